@@ -1,0 +1,59 @@
+Partial Public Class frmRanges
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GVStock As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BTNCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BTNSaveChanges As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl9 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents BTNsub As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnstock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl10 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl11 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl12 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnranges As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BTNUnsub As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BTNunstock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BTNUnrange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtRepLeadTime As System.Windows.Forms.TextBox
+    Friend WithEvents cbRepLeadTime As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents xtcCustOpt As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpCustType As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gcCustTypes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvCustTypes As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnAddNewCustType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents xtpCusts As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents btnAddNewCust As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblCustID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCustName As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcBlocked As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvBlocked As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnDelBlock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRefreshCurrCusts As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tpRangeAlias As System.Windows.Forms.TabPage
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bbiTickAll As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiUnTickAll As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bbiInvertTicks As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents chkHideUnAvail As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents tabContRanges As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabPgRanges As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabPgRangeCat As DevExpress.XtraTab.XtraTabPage
+
+End Class

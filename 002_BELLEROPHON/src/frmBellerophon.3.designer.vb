@@ -1,0 +1,50 @@
+Partial Class frmBellerophon
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents nbiRoutes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiUpdateProds As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiStockExport As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiManageRoutes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiRouteSched As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiAssignOrdsRoutes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiGoodsIn As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiFactOrdColl As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiDelColNotes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiSalesAna As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiGeographAna As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiSalesPerf As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiPerfTargets As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiAnaRelations As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiITHelp As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiITHelpMaint As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiITHelpSched As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiITHelpManage As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiCustServLog As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiCustServLogMaint As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiCustServLogSched As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiDelNotes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiExpectDels As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiCustServManage As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents xtpWelcome As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents lvMessageQueUe As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents bsiMsg As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents nbiWorktops1 As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiSuppStockImport As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents pWelcome As System.Windows.Forms.Panel
+    Friend WithEvents nbiShowReports As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents mTimer As System.Windows.Forms.Timer
+    Friend WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents tMinimize As System.Windows.Forms.Timer
+    Friend WithEvents icMain24x24 As DevExpress.Utils.ImageCollection
+    Friend WithEvents BarAndDockingController1 As DevExpress.XtraBars.BarAndDockingController
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmCustServAdmin
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabppageTypeMaintenance As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents SplitContainerControl3 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gridTypes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gridviewTypes As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gridSubTypes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gridviewSubTypes As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PopupControlContainer1 As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents listFormat As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNewType As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents bttnAddNewType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PopupControlContainer2 As DevExpress.XtraBars.PopupControlContainer
+    Friend WithEvents bttnRemove As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents listboxRemove As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bttnRemoveSub As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bttnEditRenameSub As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bttnEditAddSub As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents tabpageDeptMaint As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gridUsers As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblUserNames As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDeptUsers As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents bttnAddUser As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnRemoveUser As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents memoMail As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents comboJobType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents bttnApplyMaint As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCompletion As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmCustServAdmin
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents bttnEditRenameMain As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents PanelControl9 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents bttnMoveDown As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnMoveUp As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents DeptGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents deptgridview As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BtnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tpageSLA As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents SplitContainerControl4 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents GCpriority As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GVpriority As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BtnSaveDays As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl13 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GCsubtypes As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GVsubTypes As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl10 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl11 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents TxtUrgent As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtVhigh As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtHigh As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtMed As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtLow As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TxtVlow As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents BtnCancelDays As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lbltype As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnSetDefault As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcDeptUsers As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvDeptUsers As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnSaveUserChanges As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSaveDeptChanges As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtGaugeMaxVal As DevExpress.XtraEditors.TextEdit
+End Class

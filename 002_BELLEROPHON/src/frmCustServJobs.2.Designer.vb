@@ -1,0 +1,57 @@
+Partial Class frmCustServJobs
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents memoexAdd As DevExpress.XtraEditors.MemoExEdit
+    Friend WithEvents memoNotes As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlNotes As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblDate As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTime As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents comboboxRequest As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents comboboxAssigned As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblLogged As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gridJobs As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gridviewJobs As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents comboboxEstDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDaysLeft As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents comboboxStatus As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents comboboxPriority As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chkAssign As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkConfirm As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lookupNo As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lookupName As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents panlecontrol7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlCustomer As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents radiogroupRequest As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents bttnExport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gridCopy As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gridviewCopy As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents bttnSelectAll As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlStaff As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkRemind As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents dateeditReminder As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents BtnRefreshGrid As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LblCount As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents nextJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PrevJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,50 @@
+Partial Public Class frmDispNotes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblWedDate As System.Windows.Forms.Label
+    Friend WithEvents lblWed As System.Windows.Forms.Label
+    Friend WithEvents tvSun As System.Windows.Forms.TreeView
+    Friend WithEvents tvSat As System.Windows.Forms.TreeView
+    Friend WithEvents tvFri As System.Windows.Forms.TreeView
+    Friend WithEvents tvThu As System.Windows.Forms.TreeView
+    Friend WithEvents tvWed As System.Windows.Forms.TreeView
+    Friend WithEvents tvTue As System.Windows.Forms.TreeView
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents pOpts As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btnPrintToFollows As System.Windows.Forms.Button
+    Friend WithEvents ilSmall As System.Windows.Forms.ImageList
+    Friend WithEvents lblROUTEID As System.Windows.Forms.Label
+    Friend WithEvents lblNodeCount As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents dtpTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblStartDate As System.Windows.Forms.Label
+    Friend WithEvents btnThisWeek As System.Windows.Forms.Button
+    Friend WithEvents lbDates As System.Windows.Forms.ListBox
+    Friend WithEvents btnPrintDelSchedDay As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnPrintColNotes As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtSO As System.Windows.Forms.TextBox
+    Friend WithEvents txtFindSO As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents chkboxRepOpt As System.Windows.Forms.CheckBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents cmsTV As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ExplodeOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CollapseAllNodesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPrintPreDelNotes As System.Windows.Forms.Button
+    Friend WithEvents btnDelNotesDay As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmExpectedDels
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSatDate As System.Windows.Forms.Label
+    Friend WithEvents lblSat As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblFriDate As System.Windows.Forms.Label
+    Friend WithEvents lblFri As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblThuDate As System.Windows.Forms.Label
+    Friend WithEvents lblThu As System.Windows.Forms.Label
+    Friend WithEvents pWedTop As System.Windows.Forms.Panel
+    Friend WithEvents lblWedDate As System.Windows.Forms.Label
+    Friend WithEvents lblWed As System.Windows.Forms.Label
+    Friend WithEvents tvSun As System.Windows.Forms.TreeView
+    Friend WithEvents tvSat As System.Windows.Forms.TreeView
+    Friend WithEvents tvFri As System.Windows.Forms.TreeView
+    Friend WithEvents tvThu As System.Windows.Forms.TreeView
+    Friend WithEvents tvWed As System.Windows.Forms.TreeView
+    Friend WithEvents tvTue As System.Windows.Forms.TreeView
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents pOpts As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ilSmall As System.Windows.Forms.ImageList
+    Friend WithEvents lblStartDate As System.Windows.Forms.Label
+    Friend WithEvents btnThisWeek As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtFindSO As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents cmsTV As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ExplodeOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CollapseAllNodesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbDates As System.Windows.Forms.ListBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents cboxOrdType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmsItem As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pNewDate As System.Windows.Forms.Panel
+    Friend WithEvents lblDateExp As System.Windows.Forms.Label
+    Friend WithEvents dtpNewDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnSetNew As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents lblItem As System.Windows.Forms.Label
+    Friend WithEvents lblNodeCount As System.Windows.Forms.Label
+    Friend WithEvents lblROUTEID As System.Windows.Forms.Label
+    Friend WithEvents txtSelRoute As System.Windows.Forms.TextBox
+    Friend WithEvents lblItemID As System.Windows.Forms.Label
+    Friend WithEvents btnCreateGRN As System.Windows.Forms.Button
+End Class

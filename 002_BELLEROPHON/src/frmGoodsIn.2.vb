@@ -1,0 +1,4 @@
+Partial Public Class frmGoodsIn
+    Inherits System.Windows.Forms.Form
+
+End Class

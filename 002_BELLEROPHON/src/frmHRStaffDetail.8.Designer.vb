@@ -1,0 +1,51 @@
+Partial Class frmHRStaffDetail
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents comboDepartment As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents bttnViewUpdate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents timeLunchFinThursday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinMonday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinTuesday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinSaturday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinSunday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinWednesday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents timeLunchFinFriday As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents scrollEdit As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents scrollView As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents LabelControl45 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl43 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl41 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkDoctorsNote As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtEditNotes As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents comboDateStart As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents comboDateEnd As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents comboType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents bttnEditCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnEditSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblTotMatPat As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotIll As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotTrain As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotUnauth As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTotHol As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gridviewEduInfo As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents tabTandD As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabpageTraining As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents bttnApplyGeneral As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkCanSell As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl46 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents comboDeptGen As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents gridSalesOutlets As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gridviewSalesOutlets As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents bttnSaveJobRole As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkRoleCanSell As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl49 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pnlSalesOutlets As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents bttnOutletRemove As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnOutletDefault As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnOutletAdd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkCodeReq As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents comboOutlet As DevExpress.XtraEditors.ComboBoxEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmManuCutList
+    Inherits System.Windows.Forms.Form
+
+End Class

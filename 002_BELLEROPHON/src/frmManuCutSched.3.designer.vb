@@ -1,0 +1,53 @@
+Partial Class frmManuCutSched
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbThu5Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed6Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed5Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbFri4Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue6Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbThu4Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue5Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed4Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbFri3Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon6Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbThu3Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue4Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed3Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbFri2Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon5Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbThu2Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue3Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed2Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon4Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue2Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbFri1Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon3Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbThu1Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbWed1Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon2Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbTue1Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbMon1Perc As System.Windows.Forms.TextBox
+    Friend WithEvents tbFriError As System.Windows.Forms.Label
+    Friend WithEvents tbThuError As System.Windows.Forms.Label
+    Friend WithEvents tbWedError As System.Windows.Forms.Label
+    Friend WithEvents tbTueError As System.Windows.Forms.Label
+    Friend WithEvents tbMonError As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cmBlank As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tbWeeksToPull As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents btnUpdateWks As System.Windows.Forms.Button
+    Friend WithEvents hiddenCutCapPlanList As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents cutCapPlanDropDown As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents hiddenCheckList As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents hiddengroupidlist As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents groupcombo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents hiddengroupdefault As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents txtgroupcap As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+End Class

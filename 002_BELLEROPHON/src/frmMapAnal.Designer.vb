@@ -1,0 +1,3 @@
+Partial Class frmMapAnal
+
+End Class

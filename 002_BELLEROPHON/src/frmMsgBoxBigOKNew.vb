@@ -1,0 +1,88 @@
+''' <summary>
+''' Single-acknowledge dialog. Button2 is hidden in the designer, so a click on Button1 leaves
+''' ReturnValue at 1.
+''' </summary>
+Public Class frmMsgBoxBigOKNew
+    Private msTitle As String
+    Private msPrompt As String
+    Private mavButton1 As String
+    Private mavbutton2 As String
+    Private mlReturn As Long
+
+    Public Property Title() As String
+        Get
+            Return Me.msTitle
+        End Get
+        Set(ByVal Value As String)
+            Me.msTitle = Value
+        End Set
+    End Property
+    Public Property Prompt() As String
+        Get
+            Return Me.msPrompt
+        End Get
+        Set(ByVal Value As String)
+            Me.msPrompt = Value
+        End Set
+    End Property
+    Public Property aButton1() As String
+        Get
+            Return Me.mavButton1
+        End Get
+        Set(ByVal Value As String)
+            Me.mavButton1 = Value
+        End Set
+    End Property
+    Public Property aButton2() As String
+        Get
+            Return Me.mavbutton2
+        End Get
+        Set(ByVal Value As String)
+            Me.mavbutton2 = Value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Stays 0 until a button is pressed.
+    ''' </summary>
+    Public ReadOnly Property ReturnValue() As Long
+        Get
+            Return Me.mlReturn
+        End Get
+    End Property
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Dispose()
+        Me.mlReturn = CLng(Me.Button1.Tag)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Dispose()
+        Me.mlReturn = CLng(Me.Button2.Tag)
+    End Sub
+
+    Private CloseMe As Boolean
+    ''' <summary>
+    ''' CloseMe is never set, so the title-bar X cannot close the form. Button1 ends it by
+    ''' disposing.
+    ''' </summary>
+    Private Sub frmcMsgBox_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        If Me.CloseMe = False Then e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Reapplied on each activation. aButton2 still labels the hidden Button2.
+    ''' </summary>
+    Private Sub frmcMsgBox_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Me.Text = Me.msTitle
+        Me.Title = Me.msTitle
+        Me.lMessage.Text = Me.msPrompt
+        Me.Button1.Text = Me.mavButton1
+        Me.Button2.Text = Me.mavbutton2
+        Me.Button1.Tag = 1
+        Me.Button2.Tag = 2
+        ' 0.88 leaves the dialog 12% see-through.
+        Me.Opacity = 0.88
+    End Sub
+
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmPOCollation1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ColumnHeader74 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader75 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader76 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader77 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents pRetItems As System.Windows.Forms.Panel
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Splitter9 As System.Windows.Forms.Splitter
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TickAllCommercialOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnTickAllCommercialOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TickAllRetailOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnTickAllRetailOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pProgress As System.Windows.Forms.Panel
+    Friend WithEvents lblProgHead As System.Windows.Forms.Label
+    Friend WithEvents pb1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnGenerateCommercial As System.Windows.Forms.Button
+    Friend WithEvents btnGenerateRetail As System.Windows.Forms.Button
+    Friend WithEvents lblOutlet As System.Windows.Forms.Label
+    Friend WithEvents btnReset As System.Windows.Forms.Button
+    Friend WithEvents chkItemDelDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpItemDelDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkComDelDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpComDeldate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkRetDelDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtpRetDelDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ColumnHeader95 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader96 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader97 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Doors As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Appl As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Other As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MarkDoorsAsDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarkApplAsDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarkOtherAsDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MarkDoorsAsUnDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarkApplAsUnDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarkOtherAsUnDoneOnSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboxSOutlets As System.Windows.Forms.ComboBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents OrdType As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents rbCollated As System.Windows.Forms.RadioButton
+    Friend WithEvents rbContinuous As System.Windows.Forms.RadioButton
+    Friend WithEvents rbSingle As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents dgItems As System.Windows.Forms.DataGridView
+    Friend WithEvents chkbStock As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbToOrder As System.Windows.Forms.CheckBox
+    Friend WithEvents chkbAppl As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmRanges
+    Inherits System.Windows.Forms.Form
+
+End Class

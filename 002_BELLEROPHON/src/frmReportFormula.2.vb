@@ -1,0 +1,4 @@
+Partial Public Class frmReportFormula
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmReportStore1
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gcReports As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvReports As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents xtcReports As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpRepOpts As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpRepGroups As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents xtpMisc As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents btnExportReps As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents rgTickOpts As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents pbProg As DevExpress.XtraEditors.ProgressBarControl
+    Friend WithEvents btnDeleteReps As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnImportNewRep As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnImportReplace As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRenameRep As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcUsers As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvUsers As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents gcReportGroups As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvReportGroups As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnAssignUsersToGroup As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnRenameGroup As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents rgGroupTick As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents btnDeleteGroup As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCreateGroup As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcRepsInGroup As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvRepsInGroup As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnDeleteRepsFromGroup As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnAssignRepsToGroup As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gcRepGroupUsers As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gvRepGroupUsers As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents rgTickUsers As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents PanelControl7 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents rgTickRepsInGroup As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents cboxDept As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents rgTickUsersInGroup As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents btnDeleteUsersFromGroup As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents xtpUsers As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmReports2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents tabcontrolReports As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabpageDesign As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabpageRelationships As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents PrintPreviewRepositoryItemComboBox1 As DevExpress.XtraPrinting.Preview.PrintPreviewRepositoryItemComboBox
+    Friend WithEvents XtraScrollableControl2 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents tabpageReportEdit As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents pnlFieldView As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents XtraScrollableControl3 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents PanelControl9 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlFormulaCalc As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlIf As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lookupThenField As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents txtThenValue As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents bttnPopupSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents comboThenValue As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents bttnLOrEqual As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnOr As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnAnd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnGThan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnNotEqual As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnGOrEqual As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnEquals As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnLThan As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents comboThenType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCalc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lookupFormulaField As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents comboCalcTotal As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents comboCalcFormulae As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents bttnCalcMinus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcBack As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcDivide As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcPlus As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcClear As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcMult As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcRBracket As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalc9 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcPower As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalc6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcLBracket As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalc3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalcPoint As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents bttnCalc4 As DevExpress.XtraEditors.SimpleButton
+End Class

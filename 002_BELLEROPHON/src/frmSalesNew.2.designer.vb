@@ -1,0 +1,56 @@
+Partial Class frmSalesNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSolidSurf As System.Windows.Forms.TextBox
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmsCopy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyListInformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGetDelDates As System.Windows.Forms.Button
+    Friend WithEvents txtActDelDate As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents pDelDates As System.Windows.Forms.Panel
+    Friend WithEvents lblAvailDates As System.Windows.Forms.Label
+    Friend WithEvents lvAvailDates As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader32 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnCancelDelDates As System.Windows.Forms.Button
+    Friend WithEvents btnUseDate As System.Windows.Forms.Button
+    Friend WithEvents btnClearActDate As System.Windows.Forms.Button
+    Friend WithEvents lblROUTEID As System.Windows.Forms.Label
+    Friend WithEvents btnAck As System.Windows.Forms.Button
+    Friend WithEvents chkboxEmailAck As System.Windows.Forms.CheckBox
+    Friend WithEvents chkboxPrintAck As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCopyFromCust As System.Windows.Forms.Button
+    Friend WithEvents btnUseReqDate As System.Windows.Forms.Button
+    Friend WithEvents btnUseAppDate As System.Windows.Forms.Button
+    Friend WithEvents txtCustRef As System.Windows.Forms.TextBox
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents btnFindCustRef As System.Windows.Forms.Button
+    Friend WithEvents txtFindCustRef As System.Windows.Forms.TextBox
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents lblCustType As System.Windows.Forms.Label
+    Friend WithEvents txtOverrideVAT As System.Windows.Forms.TextBox
+    Friend WithEvents chkOverrideVAT As System.Windows.Forms.CheckBox
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents cboxNonVATAppl As System.Windows.Forms.ComboBox
+    Friend WithEvents txtNonVATAppl As System.Windows.Forms.TextBox
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents txtMarginPer As System.Windows.Forms.TextBox
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents txtMargin As System.Windows.Forms.TextBox
+    Friend WithEvents chkSummary As System.Windows.Forms.CheckBox
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents txtReqAppTime As System.Windows.Forms.TextBox
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents txtAddIntNote As System.Windows.Forms.TextBox
+    Friend WithEvents btnAddIntNote As System.Windows.Forms.Button
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents txtIntNote As System.Windows.Forms.TextBox
+    Friend WithEvents btnLUDefDrawerHandle As System.Windows.Forms.Button
+    Friend WithEvents txtDefDrawerHandle As System.Windows.Forms.TextBox
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents btnLUItemDrawerHandle As System.Windows.Forms.Button
+    Friend WithEvents txtItemDrawerHandle As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,64 @@
+Partial Class frmSalesNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label119 As Label
+    Friend WithEvents iDrawerHandle As ColumnHeader
+    Friend WithEvents iDrawerHandleID As ColumnHeader
+    Friend WithEvents ColumnHeader51 As ColumnHeader
+    Friend WithEvents txtWtopDepth As TextBox
+    Friend WithEvents lblWtopDepth As Label
+    Friend WithEvents iDepth As ColumnHeader
+    Friend WithEvents ColumnHeader52 As ColumnHeader
+    Friend WithEvents btnRemoveItemErrors As Button
+    Friend WithEvents ColumnHeader53 As ColumnHeader
+    Friend WithEvents lblORDSTATID As Label
+    Friend WithEvents Label76 As Label
+    Friend WithEvents pCollection As Panel
+    Friend WithEvents chkCollection As CheckBox
+    Friend WithEvents txtCollectRef As TextBox
+    Friend WithEvents Label79 As Label
+    Friend WithEvents Label78 As Label
+    Friend WithEvents pCollectDate As Panel
+    Friend WithEvents txtCollectDate As TextBox
+    Friend WithEvents Label120 As Label
+    Friend WithEvents rbUseOther As RadioButton
+    Friend WithEvents rbUseDel As RadioButton
+    Friend WithEvents pCollectionOther As System.Windows.Forms.Panel
+    Friend WithEvents btnLUOther As System.Windows.Forms.Button
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents txtCustCollection As System.Windows.Forms.TextBox
+    Friend WithEvents lblCOLLDELID As System.Windows.Forms.Label
+    Friend WithEvents iReturned As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tsSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsReturned As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsNotReturned As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnUseDefCol As System.Windows.Forms.Button
+    Friend WithEvents btnUseDefRange As System.Windows.Forms.Button
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents cboxSOrdProg As System.Windows.Forms.ComboBox
+    Friend WithEvents pLinkOrdItems As System.Windows.Forms.Panel
+    Friend WithEvents lvLinkOrdItems As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader57 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnLink As System.Windows.Forms.Button
+    Friend WithEvents btnCancelLink As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader58 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader59 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnUpdateCustRef As System.Windows.Forms.Button
+    Friend WithEvents chkboxEmailMe As System.Windows.Forms.CheckBox
+    Friend WithEvents cbOverride As System.Windows.Forms.CheckBox
+    Friend WithEvents btnShowToFollow As System.Windows.Forms.Button
+    Friend WithEvents btnUndoLink As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader61 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents pCredit As System.Windows.Forms.Panel
+    Friend WithEvents btnCreateCredNote As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents tbCarcCopy As System.Windows.Forms.TextBox
+    Friend WithEvents btCarcCopy As System.Windows.Forms.Button
+    Friend WithEvents tbRangeCopy As System.Windows.Forms.TextBox
+    Friend WithEvents Label125 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmSalesNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader27 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Splitter5 As System.Windows.Forms.Splitter
+    Friend WithEvents pOrderPrices As System.Windows.Forms.Panel
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents txtTotList As System.Windows.Forms.TextBox
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents txtNoOfItems As System.Windows.Forms.TextBox
+    Friend WithEvents lblITEMTYPEID As System.Windows.Forms.Label
+    Friend WithEvents pExtraPricing As System.Windows.Forms.Panel
+    Friend WithEvents cboxVATFloor As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxVATFit As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxVATTile As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxVATAppl As System.Windows.Forms.ComboBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents cboxVATFurn As System.Windows.Forms.ComboBox
+    Friend WithEvents txtEnv As System.Windows.Forms.TextBox
+    Friend WithEvents txtFloor As System.Windows.Forms.TextBox
+    Friend WithEvents txtFit As System.Windows.Forms.TextBox
+    Friend WithEvents txtTile As System.Windows.Forms.TextBox
+    Friend WithEvents txtVATAppl As System.Windows.Forms.TextBox
+    Friend WithEvents txtFurn As System.Windows.Forms.TextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents cboxVATCover As System.Windows.Forms.ComboBox
+    Friend WithEvents txtCover As System.Windows.Forms.TextBox
+    Friend WithEvents cboxVATLoad As System.Windows.Forms.ComboBox
+    Friend WithEvents txtLoad As System.Windows.Forms.TextBox
+    Friend WithEvents cboxVATCarri As System.Windows.Forms.ComboBox
+    Friend WithEvents txtCarri As System.Windows.Forms.TextBox
+    Friend WithEvents cboxVATPartP As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPartP As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmSalesOrdsNew
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl69 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtItemHandle As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl70 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboxItemHanding As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl71 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboxItemDecEnd As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl72 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cboxItemDecHand As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl73 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtItemNotes As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtWtopLen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblWtopLen As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtWtopDepth As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblWtopDepth As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblITEMLENGTH As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblITEMTYPEID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblListPrice As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblSTOCKID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pImport As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnImport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRemoveItemErrors As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents pItemTotals As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GridOrdItemsP As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewOrdItemsP As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents pLinkOrdItems As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnCancelLink As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnUndoLink As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnLink As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridLinkOrdItems As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewLinkOrdItems As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblCodesFound As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCustNo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnUseDefRange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnUseDefCol As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnClearItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtNoOfItems As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl74 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnAck As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtTotList As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl75 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtTotDisc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl76 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtItemGTot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl79 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtTotVAT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl78 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtItemTot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl77 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents pCredit As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btLead As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCreateCredNote As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkboxPrintAck As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents xscInvDetails As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents txtOverrideVAT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnRefreshPrices As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtInvGTot As DevExpress.XtraEditors.TextEdit
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmSalesOrdsNew
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl80 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl90 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtOrdStatus As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtInvTot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl81 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl89 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtOrdProgress As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtInvVAT As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblROUTEID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl88 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblORDSTATID As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkOverrideVAT As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl82 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtMargin As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnUpdatePricing As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pCollDate As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents dtpCollDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl86 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnCancelCollDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnUseCollDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtMarginPer As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pStore As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents dtpDefDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl87 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnCancelDefDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDefDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkboxIStore As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents pCollectDate As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtCollectDate As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl85 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl84 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtActDelDate As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pInvBoxs As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents xscInvBoxs As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents flpInvBoxs As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents lblTempDelDate As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnUpdateNotes As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtDefColSearch As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents pInfo As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents GridCustOrders As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewCustOrders As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl92 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblCustOrders As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents meItemNotes As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents lblCustFocusRow As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl93 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCustOrdMonths As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnSchedColSets As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnConvBlanket As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnCallOffItems As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkboxShowLinked As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+End Class

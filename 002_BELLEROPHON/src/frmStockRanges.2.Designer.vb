@@ -1,0 +1,51 @@
+Partial Class frmStockRanges
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents spCRangesMain As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtRangeSearch As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grdRanges As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewRanges As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtSelectedRange As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnlStockVals As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents pnlDiscounts As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlCosts As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtColourMargin2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtColourAvCost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents SplitContainerControl3 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents btnCopyLPrice As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRemRanges As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents btnAddRangesProd As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddRange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPrintLabels As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtLowLeadTime As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtListPrice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grdSuppInfo As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewSuppInfo As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grdSuppliers As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewSuppliers As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SplitContainerControl4 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents pnlSuppliers As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnAddSupplier As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtReqQty As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMinOrdQty As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCommCost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCommCurrCost As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmStockRanges
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSize As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtLTime As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRetCost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRetCurrCost As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSuppInfoDesc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSuppInfoCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtAlloc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCurrent As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtMaxLimit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMinLimit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnClear As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cbType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents grdCustLimits As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewCustLimits As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnFindRange As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnUpdateLimits As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddCustType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRemCustTypes As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chViewVals As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents bChSetDefSupp As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bChSetDefSuppAll As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bChRemSuppliers As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents bChChangeSupplier As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents txtColourMargin1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grdDiscounts As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewDiscounts As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PopupMenu2 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents bCHRemSuppInfo As DevExpress.XtraBars.BarCheckItem
+    Friend WithEvents btnAddSuppInfo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grdVals As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewVals As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnEditSuppInfo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRemSuppliers As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnRemSuppInfo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlCustLimits As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents spCCustLimits As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents cboxRangeType As DevExpress.XtraEditors.ComboBoxEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmStockRecords
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,59 @@
+Partial Class frmStockRecords
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents cbFuzzy As System.Windows.Forms.CheckBox
+    Friend WithEvents lbSearchBACK As System.Windows.Forms.ListBox
+    Friend WithEvents lRecCount As System.Windows.Forms.Label
+    Friend WithEvents lMatType As System.Windows.Forms.Label
+    Friend WithEvents lStockType As System.Windows.Forms.Label
+    Friend WithEvents kbb1 As System.Windows.Forms.CheckBox
+    Friend WithEvents kbb2 As System.Windows.Forms.CheckBox
+    Friend WithEvents kbb3 As System.Windows.Forms.CheckBox
+    Friend WithEvents lValue As System.Windows.Forms.Label
+    Friend WithEvents cAvail As System.Windows.Forms.CheckBox
+    Friend WithEvents cbG3 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbG2 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbG1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbG4 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbE2 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbE3 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbE4 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbE1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lSelectedRange As System.Windows.Forms.Label
+    Friend WithEvents tcTools As System.Windows.Forms.TabControl
+    Friend WithEvents btAddNewItem As System.Windows.Forms.Button
+    Friend WithEvents EditBox As System.Windows.Forms.TextBox
+    Friend WithEvents lLocTot As System.Windows.Forms.Label
+    Friend WithEvents lLocN As System.Windows.Forms.Label
+    Friend WithEvents lLocLev As System.Windows.Forms.Label
+    Friend WithEvents lRackv As System.Windows.Forms.Label
+    Friend WithEvents LBayv As System.Windows.Forms.Label
+    Friend WithEvents lRowv As System.Windows.Forms.Label
+    Friend WithEvents lBase As System.Windows.Forms.Label
+    Public WithEvents Range As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SYSID As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvRanges As System.Windows.Forms.ListView
+    Friend WithEvents List As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Public WithEvents Color As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SYSID1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvColours As System.Windows.Forms.ListView
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents btDefLoc As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents lbMode As System.Windows.Forms.Label
+    Friend WithEvents btEdit As System.Windows.Forms.Button
+    Friend WithEvents btView As System.Windows.Forms.Button
+    Friend WithEvents bDescSearch As System.Windows.Forms.Button
+    Friend WithEvents btCopyCosttoAllRanges As System.Windows.Forms.Button
+    Friend WithEvents btUpdateFromColours As System.Windows.Forms.Button
+    Friend WithEvents btRemoveSelectedRanges As System.Windows.Forms.Button
+    Friend WithEvents btAddRange As System.Windows.Forms.Button
+
+End Class

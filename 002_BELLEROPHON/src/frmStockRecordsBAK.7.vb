@@ -1,0 +1,1023 @@
+Partial Class frmStockRecordsBAK
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmStockRecords))
+        Me.pTop = New System.Windows.Forms.Panel
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.pMain = New System.Windows.Forms.Panel
+        Me.pZTabHolder = New System.Windows.Forms.Panel
+        Me.lProductCode = New System.Windows.Forms.Label
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.tcStock = New System.Windows.Forms.TabControl
+        Me.tpStockRec = New System.Windows.Forms.TabPage
+        Me.expChkBox = New System.Windows.Forms.CheckBox
+        Me.expclear = New System.Windows.Forms.Button
+        Me.explbl = New System.Windows.Forms.Label
+        Me.ExpiryDate = New DevExpress.XtraEditors.DateEdit
+        Me.pCollSetFreq = New System.Windows.Forms.Panel
+        Me.btnLUCollSetFreq = New System.Windows.Forms.Button
+        Me.lCollSetFreq = New System.Windows.Forms.Label
+        Me.Label64 = New System.Windows.Forms.Label
+        Me.chkboxMadeIn = New System.Windows.Forms.CheckBox
+        Me.cAvail = New System.Windows.Forms.CheckBox
+        Me.lStockType = New System.Windows.Forms.Label
+        Me.lShortDesc = New System.Windows.Forms.Label
+        Me.lLongDesc = New System.Windows.Forms.Label
+        Me.lType = New System.Windows.Forms.Label
+        Me.Label127 = New System.Windows.Forms.Label
+        Me.pDetailsHide = New System.Windows.Forms.Panel
+        Me.btnReadOnlyAccess = New System.Windows.Forms.Button
+        Me.cPub = New System.Windows.Forms.CheckBox
+        Me.tbUserInfo = New System.Windows.Forms.TextBox
+        Me.xl15 = New System.Windows.Forms.Label
+        Me.chkboxTagged = New System.Windows.Forms.CheckBox
+        Me.lValue = New System.Windows.Forms.Label
+        Me.Label63 = New System.Windows.Forms.Label
+        Me.Label56 = New System.Windows.Forms.Label
+        Me.Label53 = New System.Windows.Forms.Label
+        Me.lXCode = New System.Windows.Forms.Label
+        Me.lMCP = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.lComDiscP = New System.Windows.Forms.Label
+        Me.lRetDiscP = New System.Windows.Forms.Label
+        Me.lComDiscM = New System.Windows.Forms.Label
+        Me.lRetDiscM = New System.Windows.Forms.Label
+        Me.lMRP = New System.Windows.Forms.Label
+        Me.lMarkUpPerc = New System.Windows.Forms.Label
+        Me.lMCM = New System.Windows.Forms.Label
+        Me.lMRm = New System.Windows.Forms.Label
+        Me.lMarkUp = New System.Windows.Forms.Label
+        Me.lxm = New System.Windows.Forms.Label
+        Me.lAvail = New System.Windows.Forms.Label
+        Me.lRack = New System.Windows.Forms.Label
+        Me.lCurrent = New System.Windows.Forms.Label
+        Me.lAllocated = New System.Windows.Forms.Label
+        Me.lMinLevel = New System.Windows.Forms.Label
+        Me.xl9 = New System.Windows.Forms.Label
+        Me.lMaxLevel = New System.Windows.Forms.Label
+        Me.lBay = New System.Windows.Forms.Label
+        Me.lRow = New System.Windows.Forms.Label
+        Me.lLocation = New System.Windows.Forms.Label
+        Me.lListPrice = New System.Windows.Forms.Label
+        Me.lCostPrice = New System.Windows.Forms.Label
+        Me.xl1 = New System.Windows.Forms.Label
+        Me.xl11 = New System.Windows.Forms.Label
+        Me.xl10 = New System.Windows.Forms.Label
+        Me.xl8 = New System.Windows.Forms.Label
+        Me.xl3 = New System.Windows.Forms.Label
+        Me.xl7 = New System.Windows.Forms.Label
+        Me.Rack = New System.Windows.Forms.Label
+        Me.xl5 = New System.Windows.Forms.Label
+        Me.xl4 = New System.Windows.Forms.Label
+        Me.xl2 = New System.Windows.Forms.Label
+        Me.kbb1 = New System.Windows.Forms.CheckBox
+        Me.kbb2 = New System.Windows.Forms.CheckBox
+        Me.kbb3 = New System.Windows.Forms.CheckBox
+        Me.lTYPECODE = New System.Windows.Forms.Label
+        Me.Label113 = New System.Windows.Forms.Label
+        Me.Label112 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Label101 = New System.Windows.Forms.Label
+        Me.tpColour = New System.Windows.Forms.TabPage
+        Me.Panel17 = New System.Windows.Forms.Panel
+        Me.Barcode1 = New IDAutomation.Windows.Forms.LinearBarCode.Barcode
+        Me.btUpdateColFromRanges = New System.Windows.Forms.Button
+        Me.btRemoveSelCol = New System.Windows.Forms.Button
+        Me.lcAvail = New System.Windows.Forms.Label
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.btAddColourSelection = New System.Windows.Forms.Button
+        Me.btLabel = New System.Windows.Forms.Button
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.Panel9 = New System.Windows.Forms.Panel
+        Me.lcMax = New System.Windows.Forms.Label
+        Me.lcMin = New System.Windows.Forms.Label
+        Me.lcAllo = New System.Windows.Forms.Label
+        Me.lcCurr = New System.Windows.Forms.Label
+        Me.lLocN = New System.Windows.Forms.Label
+        Me.lBase = New System.Windows.Forms.Label
+        Me.lcOnOrd = New System.Windows.Forms.Label
+        Me.lLocSYSID = New System.Windows.Forms.Label
+        Me.Label126 = New System.Windows.Forms.Label
+        Me.Label72 = New System.Windows.Forms.Label
+        Me.lcCost = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label84 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.btGetLocations = New System.Windows.Forms.Button
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.btnAddNewLoc = New System.Windows.Forms.Button
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label71 = New System.Windows.Forms.Label
+        Me.Label70 = New System.Windows.Forms.Label
+        Me.lLocLev = New System.Windows.Forms.Label
+        Me.lCODECOLOUR = New System.Windows.Forms.Label
+        Me.bNextS = New System.Windows.Forms.Button
+        Me.Label47 = New System.Windows.Forms.Label
+        Me.Label69 = New System.Windows.Forms.Label
+        Me.Label44 = New System.Windows.Forms.Label
+        Me.bPrevS = New System.Windows.Forms.Button
+        Me.Label41 = New System.Windows.Forms.Label
+        Me.Label67 = New System.Windows.Forms.Label
+        Me.Label38 = New System.Windows.Forms.Label
+        Me.lLocTot = New System.Windows.Forms.Label
+        Me.lRowv = New System.Windows.Forms.Label
+        Me.LBayv = New System.Windows.Forms.Label
+        Me.lRackv = New System.Windows.Forms.Label
+        Me.lvColours = New System.Windows.Forms.ListView
+        Me.Color = New System.Windows.Forms.ColumnHeader
+        Me.SYSID1 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader20 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader38 = New System.Windows.Forms.ColumnHeader
+        Me.ContextMenu2 = New System.Windows.Forms.ContextMenu
+        Me.MenuItem3 = New System.Windows.Forms.MenuItem
+        Me.MenuItem4 = New System.Windows.Forms.MenuItem
+        Me.tpRange = New System.Windows.Forms.TabPage
+        Me.Panel18 = New System.Windows.Forms.Panel
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.btUpdateFromColours = New System.Windows.Forms.Button
+        Me.btRemoveSelectedRanges = New System.Windows.Forms.Button
+        Me.btAddRange = New System.Windows.Forms.Button
+        Me.btCopyPricetoAllRanges = New System.Windows.Forms.Button
+        Me.tbUpdateCode = New System.Windows.Forms.TextBox
+        Me.Panel11 = New System.Windows.Forms.Panel
+        Me.lvRanges = New System.Windows.Forms.ListView
+        Me.Range = New System.Windows.Forms.ColumnHeader
+        Me.List = New System.Windows.Forms.ColumnHeader
+        Me.LeadTime = New System.Windows.Forms.ColumnHeader
+        Me.SYSID = New System.Windows.Forms.ColumnHeader
+        Me.RangeID = New System.Windows.Forms.ColumnHeader
+        Me.ContextMenu1 = New System.Windows.Forms.ContextMenu
+        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.MenuItem2 = New System.Windows.Forms.MenuItem
+        Me.lSelectedRange = New System.Windows.Forms.Label
+        Me.Panel10 = New System.Windows.Forms.Panel
+        Me.lCommCost1 = New System.Windows.Forms.Label
+        Me.Label130 = New System.Windows.Forms.Label
+        Me.lRetCost1 = New System.Windows.Forms.Label
+        Me.Label128 = New System.Windows.Forms.Label
+        Me.lblDefSupCount = New System.Windows.Forms.Label
+        Me.Label122 = New System.Windows.Forms.Label
+        Me.lvSupplierPrices = New System.Windows.Forms.ListView
+        Me.ColumnHeader8 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader12 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader9 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader11 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader17 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader18 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader25 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader26 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader27 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader7 = New System.Windows.Forms.ColumnHeader
+        Me.cmsSuppCodes = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.RemoveTickedCodesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.lvSupps = New System.Windows.Forms.ListView
+        Me.ColumnHeader36 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader24 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader37 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader39 = New System.Windows.Forms.ColumnHeader
+        Me.cmsDefSupp = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator
+        Me.RemoveCheckedSuppliersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.RemoveDuplicateDefaultSupplierToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ChangeSupplierFromToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ChangeDefSupplierForThisProductInAllRangesToToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.lReqQty = New System.Windows.Forms.Label
+        Me.Label80 = New System.Windows.Forms.Label
+        Me.tbNewSuppCode = New System.Windows.Forms.TextBox
+        Me.btAddNewCode = New System.Windows.Forms.Button
+        Me.tbNewSuppDesc = New System.Windows.Forms.TextBox
+        Me.btGetPackTypes = New System.Windows.Forms.Button
+        Me.Label77 = New System.Windows.Forms.Label
+        Me.Label119 = New System.Windows.Forms.Label
+        Me.lblSuppPriceID = New System.Windows.Forms.Label
+        Me.Label79 = New System.Windows.Forms.Label
+        Me.lPackType = New System.Windows.Forms.Label
+        Me.btGetSuppliers = New System.Windows.Forms.Button
+        Me.Label118 = New System.Windows.Forms.Label
+        Me.btClearSupp = New System.Windows.Forms.Button
+        Me.Label117 = New System.Windows.Forms.Label
+        Me.lPackSize = New System.Windows.Forms.Label
+        Me.lMinOrdQty = New System.Windows.Forms.Label
+        Me.btClearPrices = New System.Windows.Forms.Button
+        Me.lRetCost = New System.Windows.Forms.Label
+        Me.lCommCost = New System.Windows.Forms.Label
+        Me.Label78 = New System.Windows.Forms.Label
+        Me.lSuppDesc = New System.Windows.Forms.Label
+        Me.lSuppCode = New System.Windows.Forms.Label
+        Me.Label29 = New System.Windows.Forms.Label
+        Me.Label76 = New System.Windows.Forms.Label
+        Me.lLeadT = New System.Windows.Forms.Label
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.txtFindRangeR = New System.Windows.Forms.TextBox
+        Me.Label111 = New System.Windows.Forms.Label
+        Me.lLeadTime = New System.Windows.Forms.Label
+        Me.Label82 = New System.Windows.Forms.Label
+        Me.lLpInR = New System.Windows.Forms.Label
+        Me.Label75 = New System.Windows.Forms.Label
+        Me.btCopyCosttoAllRanges = New System.Windows.Forms.Button
+        Me.tpStruct = New System.Windows.Forms.TabPage
+        Me.lbl_GROOVE_4 = New System.Windows.Forms.Label
+        Me.lbl_GROOVE_2 = New System.Windows.Forms.Label
+        Me.lbl_GROOVE_1 = New System.Windows.Forms.Label
+        Me.lbl_GROOVE_3 = New System.Windows.Forms.Label
+        Me.lbl_EDGE_4 = New System.Windows.Forms.Label
+        Me.lbl_EDGE_2 = New System.Windows.Forms.Label
+        Me.lbl_EDGE_1 = New System.Windows.Forms.Label
+        Me.lbl_EDGE_3 = New System.Windows.Forms.Label
+        Me.Label129 = New System.Windows.Forms.Label
+        Me.Label66 = New System.Windows.Forms.Label
+        Me.lWeight = New System.Windows.Forms.Label
+        Me.chkboxPostalItem = New System.Windows.Forms.CheckBox
+        Me.lHanding = New System.Windows.Forms.Label
+        Me.Label121 = New System.Windows.Forms.Label
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.rbEach = New System.Windows.Forms.RadioButton
+        Me.rbArea = New System.Windows.Forms.RadioButton
+        Me.rbLengths = New System.Windows.Forms.RadioButton
+        Me.btRemoveImage = New System.Windows.Forms.Button
+        Me.lNoImage = New System.Windows.Forms.Label
+        Me.btAddImage = New System.Windows.Forms.Button
+        Me.btLinks = New System.Windows.Forms.Button
+        Me.pbDrawing = New System.Windows.Forms.PictureBox
+        Me.Label110 = New System.Windows.Forms.Label
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.Label62 = New System.Windows.Forms.Label
+        Me.Label17 = New System.Windows.Forms.Label
+        Me.Label16 = New System.Windows.Forms.Label
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.lzd = New System.Windows.Forms.Label
+        Me.lyd = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.lXd = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.pbRightGroove = New System.Windows.Forms.PictureBox
+        Me.pbLeftGroove = New System.Windows.Forms.PictureBox
+        Me.pbBottomGroove = New System.Windows.Forms.PictureBox
+        Me.pbTopGroove = New System.Windows.Forms.PictureBox
+        Me.pbRightEdge = New System.Windows.Forms.PictureBox
+        Me.pbLeftEdge = New System.Windows.Forms.PictureBox
+        Me.pbBottomEdge = New System.Windows.Forms.PictureBox
+        Me.pbTopEdge = New System.Windows.Forms.PictureBox
+        Me.pbGrooveWood = New System.Windows.Forms.PictureBox
+        Me.pbEdgeWood = New System.Windows.Forms.PictureBox
+        Me.Label20 = New System.Windows.Forms.Label
+        Me.pbEdge = New System.Windows.Forms.PictureBox
+        Me.Label18 = New System.Windows.Forms.Label
+        Me.cbG3 = New System.Windows.Forms.CheckBox
+        Me.cbG2 = New System.Windows.Forms.CheckBox
+        Me.cbG1 = New System.Windows.Forms.CheckBox
+        Me.cbG4 = New System.Windows.Forms.CheckBox
+        Me.cbE2 = New System.Windows.Forms.CheckBox
+        Me.cbE3 = New System.Windows.Forms.CheckBox
+        Me.cbE4 = New System.Windows.Forms.CheckBox
+        Me.cbE1 = New System.Windows.Forms.CheckBox
+        Me.pbGroove = New System.Windows.Forms.PictureBox
+        Me.Label19 = New System.Windows.Forms.Label
+        Me.Panel3 = New System.Windows.Forms.Panel
+        Me.pn4 = New System.Windows.Forms.Panel
+        Me.Label61 = New System.Windows.Forms.Label
+        Me.Label49 = New System.Windows.Forms.Label
+        Me.lgz4 = New System.Windows.Forms.Label
+        Me.Label51 = New System.Windows.Forms.Label
+        Me.Label52 = New System.Windows.Forms.Label
+        Me.lgy4 = New System.Windows.Forms.Label
+        Me.Label54 = New System.Windows.Forms.Label
+        Me.Label55 = New System.Windows.Forms.Label
+        Me.lgx4 = New System.Windows.Forms.Label
+        Me.Label57 = New System.Windows.Forms.Label
+        Me.pn3 = New System.Windows.Forms.Panel
+        Me.Label60 = New System.Windows.Forms.Label
+        Me.Label40 = New System.Windows.Forms.Label
+        Me.lgz3 = New System.Windows.Forms.Label
+        Me.Label42 = New System.Windows.Forms.Label
+        Me.Label43 = New System.Windows.Forms.Label
+        Me.lgy3 = New System.Windows.Forms.Label
+        Me.Label45 = New System.Windows.Forms.Label
+        Me.Label46 = New System.Windows.Forms.Label
+        Me.lgx3 = New System.Windows.Forms.Label
+        Me.Label48 = New System.Windows.Forms.Label
+        Me.pn2 = New System.Windows.Forms.Panel
+        Me.lgy2 = New System.Windows.Forms.Label
+        Me.Label36 = New System.Windows.Forms.Label
+        Me.Label37 = New System.Windows.Forms.Label
+        Me.lgx2 = New System.Windows.Forms.Label
+        Me.Label39 = New System.Windows.Forms.Label
+        Me.Label59 = New System.Windows.Forms.Label
+        Me.Label31 = New System.Windows.Forms.Label
+        Me.lgz2 = New System.Windows.Forms.Label
+        Me.Label33 = New System.Windows.Forms.Label
+        Me.Label34 = New System.Windows.Forms.Label
+        Me.pn1 = New System.Windows.Forms.Panel
+        Me.Label28 = New System.Windows.Forms.Label
+        Me.lgz1 = New System.Windows.Forms.Label
+        Me.Label30 = New System.Windows.Forms.Label
+        Me.Label25 = New System.Windows.Forms.Label
+        Me.lgy1 = New System.Windows.Forms.Label
+        Me.Label27 = New System.Windows.Forms.Label
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.Label58 = New System.Windows.Forms.Label
+        Me.Label24 = New System.Windows.Forms.Label
+        Me.lgx1 = New System.Windows.Forms.Label
+        Me.lMatType = New System.Windows.Forms.Label
+        Me.lMATTYPECODE = New System.Windows.Forms.Label
+        Me.tpBOM = New System.Windows.Forms.TabPage
+        Me.Panel12 = New System.Windows.Forms.Panel
+        Me.cbSYSHAND = New System.Windows.Forms.ComboBox
+        Me.cbHand = New System.Windows.Forms.ComboBox
+        Me.Label120 = New System.Windows.Forms.Label
+        Me.Label116 = New System.Windows.Forms.Label
+        Me.Label98 = New System.Windows.Forms.Label
+        Me.btCopySubFromProduct = New System.Windows.Forms.Button
+        Me.btRemoveSelSub = New System.Windows.Forms.Button
+        Me.btUpdate = New System.Windows.Forms.Button
+        Me.btAddSubFromCode = New System.Windows.Forms.Button
+        Me.tbAddCode = New System.Windows.Forms.TextBox
+        Me.tbQTY = New System.Windows.Forms.TextBox
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
+        Me.tvBom = New System.Windows.Forms.TreeView
+        Me.lvBOM = New System.Windows.Forms.ListView
+        Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader5 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader14 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader15 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader16 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader34 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader35 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader40 = New System.Windows.Forms.ColumnHeader
+        Me.cmAll = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.DeSelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Panel15 = New System.Windows.Forms.Panel
+        Me.btnMoveBomDown = New System.Windows.Forms.Button
+        Me.btnMoveBomUp = New System.Windows.Forms.Button
+        Me.lShortDescBOM = New System.Windows.Forms.Label
+        Me.tpSuppliers = New System.Windows.Forms.TabPage
+        Me.Panel14 = New System.Windows.Forms.Panel
+        Me.lvRangeLevels = New System.Windows.Forms.ListView
+        Me.ColumnHeader10 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader13 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader19 = New System.Windows.Forms.ColumnHeader
+        Me.lCodeInRange = New System.Windows.Forms.Label
+        Me.Panel13 = New System.Windows.Forms.Panel
+        Me.btnDelLvlLoc = New System.Windows.Forms.Button
+        Me.lrRack = New System.Windows.Forms.Label
+        Me.Label105 = New System.Windows.Forms.Label
+        Me.lrOnOrd = New System.Windows.Forms.Label
+        Me.Label115 = New System.Windows.Forms.Label
+        Me.btrAddNewLoc = New System.Windows.Forms.Button
+        Me.btrGetLocations = New System.Windows.Forms.Button
+        Me.Label81 = New System.Windows.Forms.Label
+        Me.Label83 = New System.Windows.Forms.Label
+        Me.lrLocLev = New System.Windows.Forms.Label
+        Me.btNextRLoc = New System.Windows.Forms.Button
+        Me.Label85 = New System.Windows.Forms.Label
+        Me.btPrevRLoc = New System.Windows.Forms.Button
+        Me.Label86 = New System.Windows.Forms.Label
+        Me.lrLocTot = New System.Windows.Forms.Label
+        Me.lrLocN = New System.Windows.Forms.Label
+        Me.lrBay = New System.Windows.Forms.Label
+        Me.lrRow = New System.Windows.Forms.Label
+        Me.lrBase = New System.Windows.Forms.Label
+        Me.Label93 = New System.Windows.Forms.Label
+        Me.Label94 = New System.Windows.Forms.Label
+        Me.Label95 = New System.Windows.Forms.Label
+        Me.Label96 = New System.Windows.Forms.Label
+        Me.lrCur = New System.Windows.Forms.Label
+        Me.lrAlloc = New System.Windows.Forms.Label
+        Me.lrMin = New System.Windows.Forms.Label
+        Me.Label100 = New System.Windows.Forms.Label
+        Me.lrMax = New System.Windows.Forms.Label
+        Me.Label102 = New System.Windows.Forms.Label
+        Me.Label103 = New System.Windows.Forms.Label
+        Me.Label104 = New System.Windows.Forms.Label
+        Me.txtFindRangeLvl = New System.Windows.Forms.TextBox
+        Me.Label114 = New System.Windows.Forms.Label
+        Me.lrAvail = New System.Windows.Forms.Label
+        Me.Label87 = New System.Windows.Forms.Label
+        Me.lrLOCSYSID = New System.Windows.Forms.Label
+        Me.Label50 = New System.Windows.Forms.Label
+        Me.tpRoute = New System.Windows.Forms.TabPage
+        Me.BtnDown = New System.Windows.Forms.Button
+        Me.BtnUp = New System.Windows.Forms.Button
+        Me.SplitContainer3 = New System.Windows.Forms.SplitContainer
+        Me.lvRoutes = New System.Windows.Forms.ListView
+        Me.rCode = New System.Windows.Forms.ColumnHeader
+        Me.rRouting = New System.Windows.Forms.ColumnHeader
+        Me.rDateTime = New System.Windows.Forms.ColumnHeader
+        Me.rCost = New System.Windows.Forms.ColumnHeader
+        Me.rID = New System.Windows.Forms.ColumnHeader
+        Me.btnRemoveChkRoute = New System.Windows.Forms.Button
+        Me.Label32 = New System.Windows.Forms.Label
+        Me.lvRouteChoices = New System.Windows.Forms.ListView
+        Me.rcCode = New System.Windows.Forms.ColumnHeader
+        Me.rcRouting = New System.Windows.Forms.ColumnHeader
+        Me.rcCost = New System.Windows.Forms.ColumnHeader
+        Me.rcID = New System.Windows.Forms.ColumnHeader
+        Me.btnAddChkChoices = New System.Windows.Forms.Button
+        Me.Label35 = New System.Windows.Forms.Label
+        Me.tpCosting = New System.Windows.Forms.TabPage
+        Me.cbRE = New System.Windows.Forms.CheckBox
+        Me.cbOE = New System.Windows.Forms.CheckBox
+        Me.rbWorst = New System.Windows.Forms.RadioButton
+        Me.rbBest = New System.Windows.Forms.RadioButton
+        Me.rbAv = New System.Windows.Forms.RadioButton
+        Me.btGetParts = New System.Windows.Forms.Button
+        Me.btOverhead = New System.Windows.Forms.Button
+        Me.btLabour = New System.Windows.Forms.Button
+        Me.tbTotAv = New System.Windows.Forms.TextBox
+        Me.tbTot = New System.Windows.Forms.TextBox
+        Me.tbOver = New System.Windows.Forms.TextBox
+        Me.tbLabour = New System.Windows.Forms.TextBox
+        Me.pbBatch = New System.Windows.Forms.ProgressBar
+        Me.Label89 = New System.Windows.Forms.Label
+        Me.Label92 = New System.Windows.Forms.Label
+        Me.Label91 = New System.Windows.Forms.Label
+        Me.Label97 = New System.Windows.Forms.Label
+        Me.Label99 = New System.Windows.Forms.Label
+        Me.Label90 = New System.Windows.Forms.Label
+        Me.Label88 = New System.Windows.Forms.Label
+        Me.btCostCurrent = New System.Windows.Forms.Button
+        Me.btBatchRunCosting = New System.Windows.Forms.Button
+        Me.cbBIN = New System.Windows.Forms.CheckBox
+        Me.cbMatE = New System.Windows.Forms.CheckBox
+        Me.cbLE = New System.Windows.Forms.CheckBox
+        Me.Panel6 = New System.Windows.Forms.Panel
+        Me.lblSetTab = New System.Windows.Forms.Label
+        Me.chkboxAllTabsNotDone = New System.Windows.Forms.CheckBox
+        Me.chkboxAllTabsDone = New System.Windows.Forms.CheckBox
+        Me.chkboxTabDone = New System.Windows.Forms.CheckBox
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.SplitContainer2 = New System.Windows.Forms.SplitContainer
+        Me.lbSearchResults = New System.Windows.Forms.ListBox
+        Me.lbSearchBACK = New System.Windows.Forms.ListBox
+        Me.Panel8 = New System.Windows.Forms.Panel
+        Me.Label73 = New System.Windows.Forms.Label
+        Me.Label21 = New System.Windows.Forms.Label
+        Me.lblResults = New System.Windows.Forms.Label
+        Me.Panel16 = New System.Windows.Forms.Panel
+        Me.chkUnpublish = New System.Windows.Forms.CheckBox
+        Me.cboxSearchType = New System.Windows.Forms.ComboBox
+        Me.Label125 = New System.Windows.Forms.Label
+        Me.btBack = New System.Windows.Forms.Button
+        Me.btSuppSearch = New System.Windows.Forms.Button
+        Me.bCodeSearch = New System.Windows.Forms.Button
+        Me.cbFuzzy = New System.Windows.Forms.CheckBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.PictureBox3 = New System.Windows.Forms.PictureBox
+        Me.bDescSearch = New System.Windows.Forms.Button
+        Me.tbCode = New System.Windows.Forms.TextBox
+        Me.Panel7 = New System.Windows.Forms.Panel
+        Me.lblTools = New System.Windows.Forms.Label
+        Me.tcTools = New System.Windows.Forms.TabControl
+        Me.tTDetails = New System.Windows.Forms.TabPage
+        Me.pbCopy = New DevExpress.XtraEditors.ProgressBarControl
+        Me.cbRound1 = New System.Windows.Forms.CheckBox
+        Me.Panel5 = New System.Windows.Forms.Panel
+        Me.rbPer = New System.Windows.Forms.RadioButton
+        Me.rbPound = New System.Windows.Forms.RadioButton
+        Me.nCopyUpDwn = New System.Windows.Forms.NumericUpDown
+        Me.cbDrop = New System.Windows.Forms.CheckBox
+        Me.cbLift = New System.Windows.Forms.CheckBox
+        Me.lFont2 = New System.Windows.Forms.Label
+        Me.tbCopytoDesc = New System.Windows.Forms.TextBox
+        Me.lFont = New System.Windows.Forms.Label
+        Me.tbCopytoCode = New System.Windows.Forms.TextBox
+        Me.btCopyCode = New System.Windows.Forms.Button
+        Me.btJHCode = New System.Windows.Forms.Button
+        Me.btAddNewItem = New System.Windows.Forms.Button
+        Me.btImportDP = New System.Windows.Forms.Button
+        Me.tbNewItem = New System.Windows.Forms.TextBox
+        Me.tbDrawPower = New System.Windows.Forms.TextBox
+        Me.tTColours = New System.Windows.Forms.TabPage
+        Me.tbCopy3 = New System.Windows.Forms.TextBox
+        Me.btCopy3 = New System.Windows.Forms.Button
+        Me.Label124 = New System.Windows.Forms.Label
+        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
+        Me.btDefLoc = New System.Windows.Forms.Button
+        Me.Button9 = New System.Windows.Forms.Button
+        Me.Button28 = New System.Windows.Forms.Button
+        Me.Button32 = New System.Windows.Forms.Button
+        Me.Label23 = New System.Windows.Forms.Label
+        Me.tTRanges = New System.Windows.Forms.TabPage
+        Me.cbRound = New System.Windows.Forms.CheckBox
+        Me.lvRangeSel = New System.Windows.Forms.ListView
+        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader
+        Me.Panel4 = New System.Windows.Forms.Panel
+        Me.rbPerc = New System.Windows.Forms.RadioButton
+        Me.rbPric = New System.Windows.Forms.RadioButton
+        Me.btLiftCost = New System.Windows.Forms.Button
+        Me.rbDrop = New System.Windows.Forms.RadioButton
+        Me.btRemoveRange = New System.Windows.Forms.Button
+        Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown
+        Me.Label68 = New System.Windows.Forms.Label
+        Me.btClearRangeSel = New System.Windows.Forms.Button
+        Me.rbLift = New System.Windows.Forms.RadioButton
+        Me.ProgressBar2 = New System.Windows.Forms.ProgressBar
+        Me.Label22 = New System.Windows.Forms.Label
+        Me.btAllProdType = New System.Windows.Forms.Button
+        Me.btLiftList = New System.Windows.Forms.Button
+        Me.btSelectRanges = New System.Windows.Forms.Button
+        Me.tTStruct = New System.Windows.Forms.TabPage
+        Me.tbCopy = New System.Windows.Forms.TextBox
+        Me.btCopy = New System.Windows.Forms.Button
+        Me.Label74 = New System.Windows.Forms.Label
+        Me.tTBOM = New System.Windows.Forms.TabPage
+        Me.lBOMMatType = New System.Windows.Forms.Label
+        Me.tbBOMY = New System.Windows.Forms.TextBox
+        Me.Label109 = New System.Windows.Forms.Label
+        Me.Label108 = New System.Windows.Forms.Label
+        Me.lblBOMSearchResults = New System.Windows.Forms.Label
+        Me.bClearBOMMatType = New System.Windows.Forms.Button
+        Me.lBOMMatTypeID = New System.Windows.Forms.Label
+        Me.tbBOMX = New System.Windows.Forms.TextBox
+        Me.Label107 = New System.Windows.Forms.Label
+        Me.tbBOMCodeSearch = New System.Windows.Forms.TextBox
+        Me.Label106 = New System.Windows.Forms.Label
+        Me.bBOMCodeSearch = New System.Windows.Forms.Button
+        Me.lvBOMSearch = New System.Windows.Forms.ListView
+        Me.ColumnHeader28 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader29 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader30 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader31 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader32 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader33 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader21 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader22 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader23 = New System.Windows.Forms.ColumnHeader
+        Me.btFindComp = New System.Windows.Forms.Button
+        Me.tTROUTING = New System.Windows.Forms.TabPage
+        Me.tTSuppliers = New System.Windows.Forms.TabPage
+        Me.tbCop2 = New System.Windows.Forms.TextBox
+        Me.btcop2 = New System.Windows.Forms.Button
+        Me.Label123 = New System.Windows.Forms.Label
+        Me.tTCosting = New System.Windows.Forms.TabPage
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.lbMode = New System.Windows.Forms.Label
+        Me.bPrev = New System.Windows.Forms.Button
+        Me.bNext = New System.Windows.Forms.Button
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.lRecCount = New System.Windows.Forms.Label
+        Me.btEdit = New System.Windows.Forms.Button
+        Me.btView = New System.Windows.Forms.Button
+        Me.EditBox = New System.Windows.Forms.TextBox
+        Me.ImageList2 = New System.Windows.Forms.ImageList(Me.components)
+        Me.tTimeOut = New System.Windows.Forms.Timer(Me.components)
+        Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument
+        Me.ColorDialog1 = New System.Windows.Forms.ColorDialog
+        Me.Splitter4 = New System.Windows.Forms.Splitter
+        Me.pTop.SuspendLayout()
+        Me.pMain.SuspendLayout()
+        Me.pZTabHolder.SuspendLayout()
+        Me.tcStock.SuspendLayout()
+        Me.tpStockRec.SuspendLayout()
+        CType(Me.ExpiryDate.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ExpiryDate.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pCollSetFreq.SuspendLayout()
+        Me.tpColour.SuspendLayout()
+        Me.Panel17.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel9.SuspendLayout()
+        Me.tpRange.SuspendLayout()
+        Me.Panel18.SuspendLayout()
+        Me.Panel11.SuspendLayout()
+        Me.Panel10.SuspendLayout()
+        Me.cmsSuppCodes.SuspendLayout()
+        Me.cmsDefSupp.SuspendLayout()
+        Me.tpStruct.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.pbDrawing, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbRightGroove, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbLeftGroove, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbBottomGroove, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbTopGroove, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbRightEdge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbLeftEdge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbBottomEdge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbTopEdge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbGrooveWood, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbEdgeWood, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbEdge, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbGroove, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel3.SuspendLayout()
+        Me.pn4.SuspendLayout()
+        Me.pn3.SuspendLayout()
+        Me.pn2.SuspendLayout()
+        Me.pn1.SuspendLayout()
+        Me.tpBOM.SuspendLayout()
+        Me.Panel12.SuspendLayout()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.cmAll.SuspendLayout()
+        Me.Panel15.SuspendLayout()
+        Me.tpSuppliers.SuspendLayout()
+        Me.Panel14.SuspendLayout()
+        Me.Panel13.SuspendLayout()
+        Me.tpRoute.SuspendLayout()
+        Me.SplitContainer3.Panel1.SuspendLayout()
+        Me.SplitContainer3.Panel2.SuspendLayout()
+        Me.SplitContainer3.SuspendLayout()
+        Me.tpCosting.SuspendLayout()
+        Me.Panel6.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SplitContainer2.Panel1.SuspendLayout()
+        Me.SplitContainer2.SuspendLayout()
+        Me.Panel8.SuspendLayout()
+        Me.Panel16.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel7.SuspendLayout()
+        Me.tcTools.SuspendLayout()
+        Me.tTDetails.SuspendLayout()
+        CType(Me.pbCopy.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel5.SuspendLayout()
+        CType(Me.nCopyUpDwn, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tTColours.SuspendLayout()
+        Me.tTRanges.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tTStruct.SuspendLayout()
+        Me.tTBOM.SuspendLayout()
+        Me.tTSuppliers.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pTop
+        '
+        Me.pTop.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pTop.Controls.Add(Me.Label1)
+        Me.pTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pTop.Location = New System.Drawing.Point(0, 0)
+        Me.pTop.Name = "pTop"
+        Me.pTop.Size = New System.Drawing.Size(929, 20)
+        Me.pTop.TabIndex = 3
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.White
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(927, 18)
+        Me.Label1.TabIndex = 3
+        Me.Label1.Text = "Stock Records"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'pMain
+        '
+        Me.pMain.BackColor = System.Drawing.Color.Transparent
+        Me.pMain.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pMain.Controls.Add(Me.pZTabHolder)
+        Me.pMain.Controls.Add(Me.Panel1)
+        Me.pMain.Controls.Add(Me.Panel2)
+        Me.pMain.Controls.Add(Me.EditBox)
+        Me.pMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pMain.Location = New System.Drawing.Point(0, 28)
+        Me.pMain.Name = "pMain"
+        Me.pMain.Size = New System.Drawing.Size(929, 599)
+        Me.pMain.TabIndex = 30
+        '
+        'pZTabHolder
+        '
+        Me.pZTabHolder.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pZTabHolder.Controls.Add(Me.lProductCode)
+        Me.pZTabHolder.Controls.Add(Me.tcStock)
+        Me.pZTabHolder.Controls.Add(Me.Panel6)
+        Me.pZTabHolder.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pZTabHolder.Location = New System.Drawing.Point(0, 0)
+        Me.pZTabHolder.Name = "pZTabHolder"
+        Me.pZTabHolder.Size = New System.Drawing.Size(553, 557)
+        Me.pZTabHolder.TabIndex = 32
+        '
+        'lProductCode
+        '
+        Me.lProductCode.BackColor = System.Drawing.Color.Honeydew
+        Me.lProductCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lProductCode.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.lProductCode.Font = New System.Drawing.Font("Tahoma", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lProductCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lProductCode.ImageAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lProductCode.ImageList = Me.ImageList1
+        Me.lProductCode.Location = New System.Drawing.Point(12, 62)
+        Me.lProductCode.Name = "lProductCode"
+        Me.lProductCode.Size = New System.Drawing.Size(340, 32)
+        Me.lProductCode.TabIndex = 36
+        Me.lProductCode.Tag = "1"
+        Me.lProductCode.Text = "B060H"
+        Me.lProductCode.UseMnemonic = False
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList1.Images.SetKeyName(0, "")
+        Me.ImageList1.Images.SetKeyName(1, "")
+        '
+        'tcStock
+        '
+        Me.tcStock.Appearance = System.Windows.Forms.TabAppearance.Buttons
+        Me.tcStock.Controls.Add(Me.tpStockRec)
+        Me.tcStock.Controls.Add(Me.tpColour)
+        Me.tcStock.Controls.Add(Me.tpRange)
+        Me.tcStock.Controls.Add(Me.tpStruct)
+        Me.tcStock.Controls.Add(Me.tpBOM)
+        Me.tcStock.Controls.Add(Me.tpSuppliers)
+        Me.tcStock.Controls.Add(Me.tpRoute)
+        Me.tcStock.Controls.Add(Me.tpCosting)
+        Me.tcStock.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tcStock.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcStock.HotTrack = True
+        Me.tcStock.ImageList = Me.ImageList1
+        Me.tcStock.ItemSize = New System.Drawing.Size(0, 19)
+        Me.tcStock.Location = New System.Drawing.Point(0, 32)
+        Me.tcStock.Name = "tcStock"
+        Me.tcStock.Padding = New System.Drawing.Point(0, 0)
+        Me.tcStock.SelectedIndex = 0
+        Me.tcStock.Size = New System.Drawing.Size(551, 523)
+        Me.tcStock.TabIndex = 31
+        '
+        'tpStockRec
+        '
+        Me.tpStockRec.BackColor = System.Drawing.Color.Transparent
+        Me.tpStockRec.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.tpStockRec.Controls.Add(Me.expChkBox)
+        Me.tpStockRec.Controls.Add(Me.expclear)
+        Me.tpStockRec.Controls.Add(Me.explbl)
+        Me.tpStockRec.Controls.Add(Me.ExpiryDate)
+        Me.tpStockRec.Controls.Add(Me.pCollSetFreq)
+        Me.tpStockRec.Controls.Add(Me.chkboxMadeIn)
+        Me.tpStockRec.Controls.Add(Me.cAvail)
+        Me.tpStockRec.Controls.Add(Me.lStockType)
+        Me.tpStockRec.Controls.Add(Me.lShortDesc)
+        Me.tpStockRec.Controls.Add(Me.lLongDesc)
+        Me.tpStockRec.Controls.Add(Me.lType)
+        Me.tpStockRec.Controls.Add(Me.Label127)
+        Me.tpStockRec.Controls.Add(Me.pDetailsHide)
+        Me.tpStockRec.Controls.Add(Me.btnReadOnlyAccess)
+        Me.tpStockRec.Controls.Add(Me.cPub)
+        Me.tpStockRec.Controls.Add(Me.tbUserInfo)
+        Me.tpStockRec.Controls.Add(Me.xl15)
+        Me.tpStockRec.Controls.Add(Me.chkboxTagged)
+        Me.tpStockRec.Controls.Add(Me.lValue)
+        Me.tpStockRec.Controls.Add(Me.Label63)
+        Me.tpStockRec.Controls.Add(Me.Label56)
+        Me.tpStockRec.Controls.Add(Me.Label53)
+        Me.tpStockRec.Controls.Add(Me.lXCode)
+        Me.tpStockRec.Controls.Add(Me.lMCP)
+        Me.tpStockRec.Controls.Add(Me.Label2)
+        Me.tpStockRec.Controls.Add(Me.lComDiscP)
+        Me.tpStockRec.Controls.Add(Me.lRetDiscP)
+        Me.tpStockRec.Controls.Add(Me.lComDiscM)
+        Me.tpStockRec.Controls.Add(Me.lRetDiscM)
+        Me.tpStockRec.Controls.Add(Me.lMRP)
+        Me.tpStockRec.Controls.Add(Me.lMarkUpPerc)
+        Me.tpStockRec.Controls.Add(Me.lMCM)
+        Me.tpStockRec.Controls.Add(Me.lMRm)
+        Me.tpStockRec.Controls.Add(Me.lMarkUp)
+        Me.tpStockRec.Controls.Add(Me.lxm)
+        Me.tpStockRec.Controls.Add(Me.lAvail)
+        Me.tpStockRec.Controls.Add(Me.lRack)
+        Me.tpStockRec.Controls.Add(Me.lCurrent)
+        Me.tpStockRec.Controls.Add(Me.lAllocated)
+        Me.tpStockRec.Controls.Add(Me.lMinLevel)
+        Me.tpStockRec.Controls.Add(Me.xl9)
+        Me.tpStockRec.Controls.Add(Me.lMaxLevel)
+        Me.tpStockRec.Controls.Add(Me.lBay)
+        Me.tpStockRec.Controls.Add(Me.lRow)
+        Me.tpStockRec.Controls.Add(Me.lLocation)
+        Me.tpStockRec.Controls.Add(Me.lListPrice)
+        Me.tpStockRec.Controls.Add(Me.lCostPrice)
+        Me.tpStockRec.Controls.Add(Me.xl1)
+        Me.tpStockRec.Controls.Add(Me.xl11)
+        Me.tpStockRec.Controls.Add(Me.xl10)
+        Me.tpStockRec.Controls.Add(Me.xl8)
+        Me.tpStockRec.Controls.Add(Me.xl3)
+        Me.tpStockRec.Controls.Add(Me.xl7)
+        Me.tpStockRec.Controls.Add(Me.Rack)
+        Me.tpStockRec.Controls.Add(Me.xl5)
+        Me.tpStockRec.Controls.Add(Me.xl4)
+        Me.tpStockRec.Controls.Add(Me.xl2)
+        Me.tpStockRec.Controls.Add(Me.kbb1)
+        Me.tpStockRec.Controls.Add(Me.kbb2)
+        Me.tpStockRec.Controls.Add(Me.kbb3)
+        Me.tpStockRec.Controls.Add(Me.lTYPECODE)
+        Me.tpStockRec.Controls.Add(Me.Label113)
+        Me.tpStockRec.Controls.Add(Me.Label112)
+        Me.tpStockRec.Controls.Add(Me.Label10)
+        Me.tpStockRec.Controls.Add(Me.Label101)
+        Me.tpStockRec.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tpStockRec.ImageIndex = 1
+        Me.tpStockRec.Location = New System.Drawing.Point(4, 23)
+        Me.tpStockRec.Name = "tpStockRec"
+        Me.tpStockRec.Size = New System.Drawing.Size(543, 496)
+        Me.tpStockRec.TabIndex = 0
+        Me.tpStockRec.Text = "Details"
+        Me.tpStockRec.UseVisualStyleBackColor = True
+        '
+        'expChkBox
+        '
+        Me.expChkBox.BackColor = System.Drawing.Color.Transparent
+        Me.expChkBox.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.expChkBox.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.expChkBox.ForeColor = System.Drawing.Color.Navy
+        Me.expChkBox.Location = New System.Drawing.Point(8, 186)
+        Me.expChkBox.Name = "expChkBox"
+        Me.expChkBox.Size = New System.Drawing.Size(130, 24)
+        Me.expChkBox.TabIndex = 69
+        Me.expChkBox.Text = "Use Expiry Date"
+        Me.expChkBox.UseVisualStyleBackColor = False
+        '
+        'expclear
+        '
+        Me.expclear.BackColor = System.Drawing.Color.Transparent
+        Me.expclear.Enabled = False
+        Me.expclear.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.expclear.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.expclear.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.expclear.Location = New System.Drawing.Point(398, 187)
+        Me.expclear.Name = "expclear"
+        Me.expclear.Size = New System.Drawing.Size(122, 26)
+        Me.expclear.TabIndex = 68
+        Me.expclear.Text = "Clear Expiry Date"
+        Me.expclear.UseVisualStyleBackColor = False
+        '
+        'explbl
+        '
+        Me.explbl.BackColor = System.Drawing.Color.Transparent
+        Me.explbl.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.explbl.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.explbl.ForeColor = System.Drawing.Color.Navy
+        Me.explbl.Location = New System.Drawing.Point(151, 192)
+        Me.explbl.Name = "explbl"
+        Me.explbl.Size = New System.Drawing.Size(90, 23)
+        Me.explbl.TabIndex = 67
+        Me.explbl.Text = "Expiry Date:"
+        '
+        'ExpiryDate
+        '
+        Me.ExpiryDate.EditValue = New Date(1900, 1, 1, 0, 0, 0, 0)
+        Me.ExpiryDate.Enabled = False
+        Me.ExpiryDate.Location = New System.Drawing.Point(247, 190)
+        Me.ExpiryDate.Name = "ExpiryDate"
+        Me.ExpiryDate.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[True]
+        Me.ExpiryDate.Properties.Appearance.BackColor = System.Drawing.Color.Honeydew
+        Me.ExpiryDate.Properties.Appearance.ForeColor = System.Drawing.Color.Navy
+        Me.ExpiryDate.Properties.Appearance.Options.UseBackColor = True
+        Me.ExpiryDate.Properties.Appearance.Options.UseForeColor = True
+        Me.ExpiryDate.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
+        Me.ExpiryDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.ExpiryDate.Properties.ButtonsStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
+        Me.ExpiryDate.Properties.NullDate = New Date(1900, 1, 1, 0, 0, 0, 0)
+        Me.ExpiryDate.Properties.NullText = "Not Set"
+        Me.ExpiryDate.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.ExpiryDate.Size = New System.Drawing.Size(140, 20)
+        Me.ExpiryDate.TabIndex = 66
+        '
+        'pCollSetFreq
+        '
+        Me.pCollSetFreq.Controls.Add(Me.btnLUCollSetFreq)
+        Me.pCollSetFreq.Controls.Add(Me.lCollSetFreq)
+        Me.pCollSetFreq.Controls.Add(Me.Label64)
+        Me.pCollSetFreq.Location = New System.Drawing.Point(376, 136)
+        Me.pCollSetFreq.Name = "pCollSetFreq"
+        Me.pCollSetFreq.Size = New System.Drawing.Size(152, 48)
+        Me.pCollSetFreq.TabIndex = 65
+        Me.pCollSetFreq.Visible = False
+        '
+        'btnLUCollSetFreq
+        '
+        Me.btnLUCollSetFreq.BackColor = System.Drawing.Color.Transparent
+        Me.btnLUCollSetFreq.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnLUCollSetFreq.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnLUCollSetFreq.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnLUCollSetFreq.Location = New System.Drawing.Point(120, 24)
+        Me.btnLUCollSetFreq.Name = "btnLUCollSetFreq"
+        Me.btnLUCollSetFreq.Size = New System.Drawing.Size(32, 24)
+        Me.btnLUCollSetFreq.TabIndex = 78
+        Me.btnLUCollSetFreq.Text = "..."
+        Me.btnLUCollSetFreq.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btnLUCollSetFreq.UseVisualStyleBackColor = False
+        '
+        'lCollSetFreq
+        '
+        Me.lCollSetFreq.BackColor = System.Drawing.Color.Honeydew
+        Me.lCollSetFreq.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lCollSetFreq.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lCollSetFreq.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lCollSetFreq.ImageAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lCollSetFreq.ImageList = Me.ImageList1
+        Me.lCollSetFreq.Location = New System.Drawing.Point(8, 24)
+        Me.lCollSetFreq.Name = "lCollSetFreq"
+        Me.lCollSetFreq.Size = New System.Drawing.Size(113, 24)
+        Me.lCollSetFreq.TabIndex = 66
+        '
+        'Label64
+        '
+        Me.Label64.BackColor = System.Drawing.Color.Transparent
+        Me.Label64.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label64.ForeColor = System.Drawing.Color.Navy
+        Me.Label64.Location = New System.Drawing.Point(8, 0)
+        Me.Label64.Name = "Label64"
+        Me.Label64.Size = New System.Drawing.Size(136, 24)
+        Me.Label64.TabIndex = 65
+        Me.Label64.Text = "Collection Set Freq:"
+        '
+        'chkboxMadeIn
+        '
+        Me.chkboxMadeIn.BackColor = System.Drawing.Color.Transparent
+        Me.chkboxMadeIn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.chkboxMadeIn.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkboxMadeIn.ForeColor = System.Drawing.Color.Navy
+        Me.chkboxMadeIn.Location = New System.Drawing.Point(96, 160)
+        Me.chkboxMadeIn.Name = "chkboxMadeIn"
+        Me.chkboxMadeIn.Size = New System.Drawing.Size(80, 24)
+        Me.chkboxMadeIn.TabIndex = 56
+        Me.chkboxMadeIn.Text = "Made In"
+        Me.chkboxMadeIn.UseVisualStyleBackColor = False
+        '
+        'cAvail
+        '
+        Me.cAvail.BackColor = System.Drawing.Color.Transparent
+        Me.cAvail.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.cAvail.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cAvail.ForeColor = System.Drawing.Color.Navy
+        Me.cAvail.Location = New System.Drawing.Point(248, 160)
+        Me.cAvail.Name = "cAvail"
+        Me.cAvail.Size = New System.Drawing.Size(136, 24)
+        Me.cAvail.TabIndex = 51
+        Me.cAvail.Text = "Available in Guide"
+        Me.cAvail.UseVisualStyleBackColor = False
+        '
+        'lStockType
+        '
+        Me.lStockType.BackColor = System.Drawing.Color.Honeydew
+        Me.lStockType.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lStockType.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lStockType.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lStockType.ImageAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lStockType.ImageList = Me.ImageList1
+        Me.lStockType.Location = New System.Drawing.Point(56, 136)
+        Me.lStockType.Name = "lStockType"
+        Me.lStockType.Size = New System.Drawing.Size(192, 24)
+        Me.lStockType.TabIndex = 0
+        Me.lStockType.Text = "Unit"
+        '
+        'lShortDesc
+        '
+        Me.lShortDesc.BackColor = System.Drawing.Color.Honeydew
+        Me.lShortDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lShortDesc.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lShortDesc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lShortDesc.ImageAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lShortDesc.ImageList = Me.ImageList1
+        Me.lShortDesc.Location = New System.Drawing.Point(56, 56)
+        Me.lShortDesc.Name = "lShortDesc"
+        Me.lShortDesc.Size = New System.Drawing.Size(464, 24)
+        Me.lShortDesc.TabIndex = 0
+        Me.lShortDesc.Tag = "2"
+        Me.lShortDesc.Text = "This is The Short Description"
+        Me.lShortDesc.UseMnemonic = False
+        '
+        'lLongDesc
+        '
+        Me.lLongDesc.BackColor = System.Drawing.Color.Honeydew
+        Me.lLongDesc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lLongDesc.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lLongDesc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lLongDesc.ImageAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lLongDesc.ImageList = Me.ImageList1
+        Me.lLongDesc.Location = New System.Drawing.Point(56, 88)
+        Me.lLongDesc.Name = "lLongDesc"
+        Me.lLongDesc.Size = New System.Drawing.Size(464, 40)
+        Me.lLongDesc.TabIndex = 2
+        Me.lLongDesc.Tag = "3"
+        Me.lLongDesc.Text = "This is the longer description field for much more infomation than the short desc" & _
+            "ription field"
+        Me.lLongDesc.UseMnemonic = False
+        '
+        'lType
+        '
+        Me.lType.BackColor = System.Drawing.Color.Honeydew
+        Me.lType.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lType.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        InitializeComponentPart2()
+        InitializeComponentPart3()
+        InitializeComponentPart4()
+        InitializeComponentPart5()
+        InitializeComponentPart6()
+        InitializeComponentPart7()
+        InitializeComponentPart8()
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmStockRecordsNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents brRangeBtnByFile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarEditItem4 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemGridLookUpEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents brRangesCopyFileGrid As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesCopyByFileGrid As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit3View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemGridLookUpEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BarEditItem5 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemLookUpEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents grdCopyRanges As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesCopyGrid As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+    Friend WithEvents grdCRangesPopup As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewRangesPopup As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RangesPopUP As DevExpress.XtraEditors.PopupContainerControl
+    Friend WithEvents brBOMResults As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForBOMSearchResults As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit4View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grdCBOMResults As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewBOMResults As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BOMPopUP As DevExpress.XtraEditors.PopupContainerControl
+    Friend WithEvents rdGroupForRanges As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesFilterType As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents chMinimize As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents btnPrevCode As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents brProgBarBulkItemCopy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForProgBarBulkItemCopy As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents rbGrpCopyItemByFile As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rbBtnChooseBulkCopyFile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbBtnStartBulkCopy As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbBtnCopyBulkCopyResults As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbChkRepProdBulkCopy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForBulkCopyReplaceProdType As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents rbChRepMatBulCopy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForBulkCopyReplaceMatType As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents repForGridSelectCSVBulkCopy As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit5View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents rbTextBulkCopy As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents bulkCopyPopup As DevExpress.XtraEditors.PopupContainerControl
+    Friend WithEvents grdCBulkCopy As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grdViewBulkCopy As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemPopupContainerEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+    Friend WithEvents RepositoryItemPopupContainerEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+    Friend WithEvents rbPopUpEditCSVBulkCopy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForBulkCSVEdit As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmStockRecordsNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rbBtnNewItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbBtnImportCode As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbBtnCopyCode As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbBtnUniqueCode As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents chSetTabNotDone As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chSetAllDone As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chTabDone As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pbCopy As DevExpress.XtraEditors.ProgressBarControl
+    Friend WithEvents rbTxtCopyTo As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents BarEditItem1 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RibbonPageGroup2 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents rbTxtNewDesc As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents brBtnMenuNew As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnMenuCopy As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnMenuImport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbGrpDetailsMenu As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rbTxtDPower As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents BarStaticItem3 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarEditItem2 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForPercOrMoney As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents brPriceChange As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemSpinEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+    Friend WithEvents rbBtnCopyRouting As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brTxtRouting As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RibbonPageGroup3 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rbGrpRanges As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents brSelRanges As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemGridLookUpEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents brBtnSelectRanges As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnListByPerc As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnRemRange As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnClear As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brBtnChangeAllProd As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brRRdGrp As DevExpress.XtraBars.BarEditItem
+End Class

@@ -1,0 +1,64 @@
+Partial Class frmStockRecordsNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents brChLPrice As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repCopyLiftPrice As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents brChDPrice As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repCopyDropPrice As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents brChRPrice As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repCopyRoundPrice As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents brRGCosting As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repCosting As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents rgDetailPricing As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForDetailPricing As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents RepositoryItemRadioGroup2 As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents BarStaticItem8 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem9 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents brBOMSearchResInfo As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents chAutoSave As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents rbGrpStructureItemSettings As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btStrucChkTexture As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForStrucChkTexture As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btStrucChkPartLabels As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForStrucChkPartLabels As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btStrucChkSideLabels As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForStrucChkSideLabels As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCheckEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents BarStaticItem10 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem11 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarStaticItem12 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents rbGrpRanges3 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents cmbRangesProdType1 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesProdType1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckedComboBoxEdit
+    Friend WithEvents repForRangesTypeOrMaterial As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents cmbRangesProdType2 As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesProdType2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckedComboBoxEdit
+    Friend WithEvents BarButtonGroup2 As DevExpress.XtraBars.BarButtonGroup
+    Friend WithEvents rbGrpRanges4 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents rdGroupForRangesType As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangesBoughtIn As DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+    Friend WithEvents rbRangeProdCode As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForRangeProdCode As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents brRangeBtnTestFilter As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarStaticItem13 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents brRangeBtnCopy As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brRangeBtnRemove As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents pbRangeCopy As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents repForPbRangeCopy As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents rbGrpRanges6 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents BarStaticItem14 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents rbGrpRanges5 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnRangesChooseFile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnRangeCopyResults As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brRangeMenuPricingBtn As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents brRangeMenuCopyBtn As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbGroupRangesMenu As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents brRangeBtnFilterBy As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents rbGrpRanges7 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+
+End Class
