@@ -172,9 +172,9 @@ Partial Public Class DRAVONEXScheduler
 
 #Region "EVENTS"
 
-    Public Event LVL1Click()
-    Public Event LVL2Click()
-    Public Event LVL3Click()
+    Public Event LVL1Click As LVL1ClickEventHandler
+    Public Event LVL2Click As LVL2ClickEventHandler
+    Public Event LVL3Click As LVL3ClickEventHandler
 
 #End Region
 

@@ -29,7 +29,7 @@ Partial Public Class frmCRMCustomers
         PopTitles(cboxTitle)
         PopProdType(cboxProdType)
     End Sub
-    Private Sub GetFirstRec()
+    Friend Sub GetFirstRec()
         Dim myRecordSet As New Recordset
         Dim myQuery As String
 

@@ -14,7 +14,7 @@ Partial Public Class frmCustServ
     ''' AddHandler does not check for duplicates, so calling it twice on the same controls runs
     ''' DoHelp twice per hover.
     ''' </summary>
-    Private Sub ItterateControls(ByVal ParentCont As Control)
+    Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
         'To add mouseover help to the controls on the form - searches recursively,
         'For each control
         Dim myCont As Control

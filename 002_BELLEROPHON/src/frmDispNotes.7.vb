@@ -11,7 +11,6 @@ Imports System.web.mail
 Partial Public Class frmDispNotes
     Inherits System.Windows.Forms.Form
 
-    Public myDad As frmBellerophon
 #Region "Help"
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim hText As String

@@ -5,7 +5,7 @@ Imports DevExpress.XtraPrinting
 Partial Public Class frmExpectedDels
     Inherits System.Windows.Forms.Form
 
-    Private Sub ItterateControls(ParentCont As Control)
+    Private Sub ItterateControls(ParentCont As System.Windows.Forms.Control)
 
         For Each ctrl As Control In ParentCont.Controls
             ' Nested controls get the handler too, and each container also receives one below.

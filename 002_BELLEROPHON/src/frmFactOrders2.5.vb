@@ -437,7 +437,7 @@ Partial Public Class frmFactOrders2
             ' An empty array leaves the current signature shown. A Nothing array throws on Length
             ' and lands in the Catch, which clears the drawn lines.
             If sig.Length > 0 Then
-                _signature = New SignatureData(sig)
+                _signature = New frmSalesOrdsNew.SignatureData(sig)
                 pbSig.Invalidate()
             End If
         Catch ex As Exception

@@ -20,7 +20,7 @@ Partial Public Class frmFactOrders2
     ''' _signature stays Nothing until something assigns it, so code that reads it must allow for no
     ''' signature.
     ''' </summary>
-    Private _signature As SignatureData
+    Private _signature As frmSalesOrdsNew.SignatureData
     ''' <summary>
     ''' With WithEvents, Handles clauses follow whatever control this field holds. Assigning a new
     ''' control moves those handlers to it, and setting the field to Nothing detaches them.

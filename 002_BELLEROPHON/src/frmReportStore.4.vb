@@ -315,7 +315,7 @@ Partial Public Class frmReportStore
     ''' Walks the control tree depth first, so nested containers get the hover help too. The form
     ''' itself gets no handler because only child controls are visited.
     ''' </summary>
-    Private Sub ItterateControls(ByVal ParentCont As Control)
+    Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
 
         For Each aryCTL As Control In ParentCont.Controls
             If aryCTL.Controls.Count > 0 Then

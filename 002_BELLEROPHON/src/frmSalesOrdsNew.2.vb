@@ -21,7 +21,7 @@ Partial Public Class frmSalesOrdsNew
     ''' </summary>
     Public iOrdNo As String = "0"
     Dim sOldOutletName As String = ""
-    Dim bOrderLocked As Boolean = False, bWebOrder As Boolean = False
+    Dim bOrderLocked As Boolean = False
 
     Dim bCalcPrices As Boolean = True
     Dim bUseOutletDisc As Boolean = False
@@ -50,21 +50,21 @@ Partial Public Class frmSalesOrdsNew
 
     Dim PlanitItemErrors As Boolean = False
 
-    Dim chgSalesPerson As Boolean = False, chgContactPerson As Boolean = False, chgDefRange As Boolean = False, chgDefCarcass As Boolean = False, chgDefHandle As Boolean = False
-    Dim chgSourceMaster As Boolean = False, chgSourceDetail As Boolean = False, chgCustAge As Boolean = False, chgOrdStatus As Boolean = False, chgOrdProgress As Boolean = False, chgLevel1 As Boolean = False, chgLevel2 As Boolean = False, chgLevel3 As Boolean = False, chgLevel4 As Boolean = False, chgLevel5 As Boolean = False
-    Dim chgLevel6 As Boolean = False, chgLevel7 As Boolean = False, chgFOC1 As Boolean = False, chgFOC2 As Boolean = False
-    Dim iSalesPersonID As Long = 0, iContactPersonID As Long = 0, iDefRangeID As Long = 0, iDefCarcassID As Long = 0, iDefWorktopID As Long = 0, iDefHandleID As Long = 0, iDefDrawerHandleID As Long = 0
-    Dim iSourceMasterID As Long = 0, iSourceDetailID As Long = 0, iPaymentMethodID As Long = 0, iCustAgeID As Long = 0, iOrderStatusID As Long = 0, iOrderProgressID As Long = 0, iLevel1ID As Long = 0, iLevel2ID As Long = 0
-    Dim iLevel3ID As Long = 0, iLevel4ID As Long = 0, iLevel5ID As Long = 0, iLevel6ID As Long = 0, iLevel7ID As Long = 0, iFOC1ID As Long = 0, iFOC2ID As Long = 0
-    Dim iItemRangeID As Long = 0, iItemCarcassID As Long = 0, iItemHandleID As Long = 0, iItemDrawerHandleID As Long = 0
+    Dim chgSalesPerson As Boolean = False
+    Dim chgSourceMaster As Boolean = False
+    Dim chgLevel6 As Boolean = False
+    Dim iSalesPersonID As Long = 0
+    Dim iSourceMasterID As Long = 0
+    Dim iLevel3ID As Long = 0
+    Dim iItemRangeID As Long = 0
     Dim bItemsAmended As Boolean = False
-    Dim bLIVEFOC1 As Boolean = False, bLIVEFOC2 As Boolean = False
+    Dim bLIVEFOC1 As Boolean = False
 
     Dim sOrdTown As String = ""
 
     Dim myDefForm As New DevExpress.XtraEditors.XtraForm
     Dim myCollForm As New DevExpress.XtraEditors.XtraForm
-    Dim bDefAdded As Boolean = False, bCollAdded As Boolean = False
+    Dim bDefAdded As Boolean = False
 
     Dim bDrawOnce As Boolean = False
     Dim bFormStart As Boolean = True
@@ -87,7 +87,7 @@ Partial Public Class frmSalesOrdsNew
 
     Dim bCalcVAT As Boolean = True
 
-    Dim bVis1 As Boolean = False, bVis2 As Boolean = False, bVis3 As Boolean = False, bVis4 As Boolean = False, bVis5 As Boolean = False
+    Dim bVis1 As Boolean = False
 
     Dim bMultiAdd As Boolean = False
     Dim bCustChg As Boolean = False

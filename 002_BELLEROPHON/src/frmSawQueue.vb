@@ -255,7 +255,7 @@ Public Class frmSawQueue
     ''' lCodeColour and iStockSYSCODE first. If the lookup fails, the fields print as "na".
     ''' </summary>
     Private Sub PrintDocumentOnPrintPageFromDLL(ByVal sender As Object, _
-    ByVal ppea As Printing.PrintPageEventArgs)
+    ByVal ppea As System.Drawing.Printing.PrintPageEventArgs)
         Dim myBarcode As String = "na"
         Dim myX As String = "na"
         Dim myY As String = "na"

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data.SqlClient
-Imports ADODB = ADODB
+Imports ADODB
 Partial Public Class frmStockRecords
     Inherits System.Windows.Forms.Form
 

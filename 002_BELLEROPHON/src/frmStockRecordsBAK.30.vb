@@ -4,22 +4,6 @@ Partial Public Class frmStockRecordsBAK
     Inherits System.Windows.Forms.Form
 
 #Region " Structure "
-    ''' <summary>
-    ''' Holds one edging string per side, four sides in all; unset fields stay Nothing.
-    ''' </summary>
-    Private Structure Edgeinfo
-        Friend edge1 As String
-
-        Friend edge2 As String
-
-        Friend edge3 As String
-
-        Friend edge4 As String
-
-    End Structure
-#End Region
-
-#Region " Structure "
     Private Structure Groove
         Friend groove1 As String
 

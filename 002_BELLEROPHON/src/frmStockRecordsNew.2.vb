@@ -25,15 +25,12 @@ Partial Public Class frmStockRecordsNew
     Public transDS As New DataSet
     Public valsDT As New DataTable
     Public bLoading As Boolean = False
-    Public bNewItem As Boolean = False, bAutoUpdate As Boolean = False, bBulkCopy As Boolean = False
-    Private bBOMFrm As Boolean = False, bRangesFrm As Boolean = False, bColoursFrm As Boolean = False, bRoutingFrm As Boolean = False, _
-    bDetailsFrm As Boolean = False, bLevelsFrm As Boolean = False, bCostingFrm As Boolean = False, bDocumentsFrm As Boolean = False, _
-    bOrdersFrm As Boolean = False, bStructureFrm As Boolean = False
+    Public bNewItem As Boolean = False
     Private bCodeChanged As Boolean = False
     Private bCatsLoaded As Boolean = False
     Dim myRangesCollection As New Collection
     Dim BOMsToSearch As New Collection
-    Dim stockValID As Integer = 0, stockTransID As Integer = 0
+    Dim stockValID As Integer = 0
     ''' <summary>
     ''' New String(0) {} gives one element, holding Nothing, so the array is never empty and index 0
     ''' is valid from the start.

@@ -18,9 +18,6 @@ Partial Public Class frmSuppliers
     ''' </summary>
     Friend WithEvents btnNew As System.Windows.Forms.Button
 
-    Private myOldSuppCode As String
-    Private myOldAccNo As String
-
     Friend WithEvents pBtns As System.Windows.Forms.Panel
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents btnSave As System.Windows.Forms.Button

@@ -33,7 +33,7 @@ Partial Public Class frmWebOrdSetup
         ShowHelp(Me.Name, sender.Name, myDad, myTitle, Nothing)
     End Sub
 
-    Private Sub ItterateControls(ByVal ParentCont As Control)
+    Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
         For Each C As Control In ParentCont.Controls
             'Also recurse this method to get controls childs
             If C.Controls.Count > 0 Then ItterateControls(C)

@@ -5,17 +5,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmWorktops
     Inherits System.Windows.Forms.Form
 
-    Private Declare Auto Function BitBlt Lib "gdi32.dll" ( _
-        ByVal hdcDest As IntPtr, _
-        ByVal nXDest As Integer, _
-        ByVal nYDest As Integer, _
-        ByVal nWidth As Integer, _
-        ByVal nHeight As Integer, _
-        ByVal hdcSrc As IntPtr, _
-        ByVal nXSrc As Integer, _
-        ByVal nYSrc As Integer, _
-        ByVal dwRop As Integer) As Boolean
-
     Private Sub btOffCuts_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If cMsgBox("Yes", "No", "Are you sure?", "Check offcuts into stock", False, False) = 1 Then
             Dim strSQL As String

@@ -7,10 +7,6 @@ Partial Public Class frmWorktops1
     Inherits System.Windows.Forms.Form
 
     Private WithEvents m_PrintDocument As PrintDocument
-    Private Declare Auto Function BitBlt Lib "gdi32.dll" _
-        (ByVal hdcDest As IntPtr, ByVal nXDest As Int32, ByVal nYDest As Int32, _
-        ByVal nWidth As Int32, ByVal nHeight As Int32, ByVal hdcSrc As IntPtr, _
-        ByVal nXSrc As Int32, ByVal nYSrc As Int32, ByVal dwRop As Int32) As Boolean
 
     Private Sub btOffCuts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Runs only when cMsgBox returns 1.

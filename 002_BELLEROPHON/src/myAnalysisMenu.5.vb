@@ -1,24 +1,6 @@
 Imports System.Runtime.InteropServices
 Partial Public Class myAnalysisMenu
     Inherits System.Windows.Forms.Form
-    Private Declare Auto Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, _
-                                                     ByVal nXDest As Integer, _
-                                                     ByVal nYDest As Integer, _
-                                                     ByVal nWidth As Integer, _
-                                                     ByVal nHeight As Integer, _
-                                                     ByVal hdcSrc As IntPtr, _
-                                                     ByVal nXSrc As Integer, _
-                                                     ByVal nYSrc As Integer, _
-                                                     ByVal dwRop As Integer) _
-     As Boolean
-
-    Friend Structure mDates
-        Dim mStart As String
-        Dim mEnd As String
-        Dim mStartLy As String
-        Dim mEndLy As String
-    End Structure
-
 
     ''' <summary>
     ''' Returns one row per customer type whose CODE is in typeM. typeM goes inside IN(...) as it

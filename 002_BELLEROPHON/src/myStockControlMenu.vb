@@ -150,7 +150,7 @@ Public Class myStockControlMenu
 
     Private Sub btStockLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btStockLoc.Click
 
-        Dim fChild As New frmLocation
+        Dim fChild As New frmLocations
         If Me.bmylocations = False Then
             Me.bWeb = False
             fChild.TopLevel = False
@@ -167,6 +167,7 @@ Public Class myStockControlMenu
             fChild.Visible = True
             Me.tcStockMain.TabPages.Add(myPage)
             Me.tcStockMain.SelectedIndex = Me.tcStockMain.TabCount - 1
+            fChild.FormStart()
         Else
             SelectTabPage(Me.tcStockMain, "Locations")
         End If

@@ -44,7 +44,7 @@ Public Class myUserMenu
     End Sub
 
     Private Sub btnAlerts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlerts.Click
-        Dim myForm As New frmMyAlerts
+        Dim myForm As New frmSysAlerts
         If Not bMyAlerts Then
             ' A form must stop being top level before it can be added as a child control of a
             ' TabPage. Adding a top-level form throws.
@@ -66,8 +66,8 @@ Public Class myUserMenu
             ' Selects the page just added, which is always the last one. With "User Main" plus
             ' this page, TabCount is 2, so the index is 1.
             tcUserMenu.SelectedIndex = tcUserMenu.TabCount - 1
-            ' FormStart runs only after the form is hosted in its page and that page is selected.
-            myForm.FormStart()
+            ' FormLoad runs only after the form is hosted in its page and that page is selected.
+            myForm.FormLoad()
         Else
             ' The lookup is by tab text, so this string must match the Text given to the page when
             ' it was opened.

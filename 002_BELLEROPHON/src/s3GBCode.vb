@@ -156,7 +156,7 @@ Partial Module s3GBCode
     ''' first, and bOkOnly hides the second button.
     ''' </summary>
     Public Function cMsgBox(ByVal vaButton1 As String, ByVal vaButton2 As String, ByVal sPrompt As String, ByVal sTitle As String, Optional ByVal bError As Boolean = False, Optional ByVal bOkOnly As Boolean = False) As Long
-        Dim frmMsgBoxNew As New frmMsgBoxNew()
+        Dim frmMsgBoxNew As New frmcMsgBox()
         frmMsgBoxNew.Title = StringTrans(sTitle)
         frmMsgBoxNew.Prompt = StringTrans(sPrompt)
         frmMsgBoxNew.aButton1 = StringTrans(vaButton1)

@@ -13,14 +13,8 @@ Imports ADODB
 Imports System.Drawing.Printing.PrinterSettings
 Imports System.Drawing.Printing
 
-Namespace Global.EVNOTEC
 Partial Public Class frmCRMCustomers
     Inherits System.Windows.Forms.Form
-    ''' <summary>
-    ''' Supplies both connections used here: myConnection for ADODB recordsets and myOleConnection
-    ''' for OleDb commands. It must be set before any handler runs.
-    ''' </summary>
-    Public myDad As frmEvnotec
     Private Structure PRODTYPES
         Friend SYSID As Long
         Friend DESC As String
@@ -77,15 +71,6 @@ Partial Public Class frmCRMCustomers
         Friend SYSID As Long
         Friend DESC As String
     End Structure
-
-    Friend WithEvents SYSID As System.Windows.Forms.ColumnHeader
-    Friend WithEvents btnCopyDiscToCust As System.Windows.Forms.Button
-    Friend WithEvents btnCopyDiscToAll As System.Windows.Forms.Button
-    Friend WithEvents lviewExclusions As System.Windows.Forms.ListView
-    Friend WithEvents chkboxReplace As System.Windows.Forms.CheckBox
-    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents lblCUSTNO As System.Windows.Forms.Label
-    Friend WithEvents tcCustomers As System.Windows.Forms.TabControl
 
     ''' <summary>
     ''' Parts are joined verbatim, so mySetVal must already be a SQL literal (strings quoted) and
@@ -149,9 +134,6 @@ Partial Public Class frmCRMCustomers
         cmd.Parameters.Append(cmd.CreateParameter("customerno", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Math.Max(1, Len(custNo)), custNo))
         Return cmd.Execute()
     End Function
-
-    Private bOrdTypeChange As Boolean
-    Private bRangeTypeChange As Boolean
 
     Private Sub btnRemoveExclusions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveExclusions.Click
 
@@ -415,4 +397,3 @@ Partial Public Class frmCRMCustomers
         ItterateControls(Me)
     End Sub
 End Class
-End Namespace

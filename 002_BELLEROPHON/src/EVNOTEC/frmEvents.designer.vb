@@ -1,5 +1,4 @@
 Imports BELLEROPHON
-Namespace Global.EVNOTEC
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEvents
     Inherits DevExpress.XtraEditors.XtraForm
@@ -454,4 +453,3 @@ Partial Class frmEvents
     Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
 
 End Class
-End Namespace

@@ -1,7 +1,6 @@
 Imports BELLEROPHON
-Namespace Global.EVNOTEC
 Public Class frmEvents
-    Public myDad As frmEvnotec
+    Public myDad As frmBellerophon
     Public myMum As mySysMenu
     Public f As New frmTaskAdmin
     Public operation As String
@@ -1244,4 +1243,3 @@ Public Class frmEvents
         End Try
     End Sub
 End Class
-End Namespace

@@ -6,7 +6,6 @@ Imports DevExpress.XtraScheduler
 Imports EVNOTEC.XtraForm
 Imports EVNOTEC.frmCapacitySlot.frmCapacityPerDepartmentXdepartment
 
-Namespace Global.EVNOTEC
 Partial Public Class frmManuCutSched
     Inherits System.Windows.Forms.Form
 
@@ -266,4 +265,3 @@ Partial Public Class frmManuCutSched
 
 
 End Class
-End Namespace

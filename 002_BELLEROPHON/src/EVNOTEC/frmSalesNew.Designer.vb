@@ -1,20 +1,14 @@
 Imports BELLEROPHON
-Namespace Global.EVNOTEC
 Partial Class frmSalesNew
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents iRangeID As System.Windows.Forms.ColumnHeader
     Friend WithEvents iCarcID As System.Windows.Forms.ColumnHeader
     Friend WithEvents iHandleID As System.Windows.Forms.ColumnHeader
     Friend WithEvents iDecEnd As System.Windows.Forms.ColumnHeader
     Friend WithEvents iDecHand As System.Windows.Forms.ColumnHeader
-    Friend WithEvents txtCustEmail As System.Windows.Forms.TextBox
     Friend WithEvents Label63 As System.Windows.Forms.Label
-    Friend WithEvents txtCustFaxNo As System.Windows.Forms.TextBox
     Friend WithEvents Label62 As System.Windows.Forms.Label
-    Friend WithEvents txtCustMobileNo As System.Windows.Forms.TextBox
     Friend WithEvents Label61 As System.Windows.Forms.Label
-    Friend WithEvents txtCustTelNo As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
@@ -33,40 +27,23 @@ Partial Class frmSalesNew
     Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
     Friend WithEvents pOrdDetails As System.Windows.Forms.Panel
     Friend WithEvents btnClearItem As System.Windows.Forms.Button
-    Friend WithEvents lblItemsFound As System.Windows.Forms.Label
-    Friend WithEvents lblCUSTID As System.Windows.Forms.Label
-    Friend WithEvents lblDELID As System.Windows.Forms.Label
     Friend WithEvents lblDelCusts As System.Windows.Forms.Label
     Friend WithEvents lblDelPCode As System.Windows.Forms.Label
-    Friend WithEvents lblCusts As System.Windows.Forms.Label
     Friend WithEvents lblCustsPCode As System.Windows.Forms.Label
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lblWtopLen As System.Windows.Forms.Label
-    Friend WithEvents txtWtopLen As System.Windows.Forms.TextBox
     Friend WithEvents btnUpdateItems As System.Windows.Forms.Button
-    Friend WithEvents tpOrders As System.Windows.Forms.TabPage
     Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
     Friend WithEvents pSOFilter As System.Windows.Forms.Panel
     Friend WithEvents pSOrds As System.Windows.Forms.Panel
     Friend WithEvents Splitter3 As System.Windows.Forms.Splitter
     Friend WithEvents pSOSummary As System.Windows.Forms.Panel
-    Friend WithEvents btnFindSO As System.Windows.Forms.Button
-    Friend WithEvents txtFindSO As System.Windows.Forms.TextBox
     Friend WithEvents Label57 As System.Windows.Forms.Label
     Friend WithEvents txtSO As System.Windows.Forms.TextBox
     Friend WithEvents Label68 As System.Windows.Forms.Label
-    Friend WithEvents dtpSOTo As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label42 As System.Windows.Forms.Label
-    Friend WithEvents dtpSOFrom As System.Windows.Forms.DateTimePicker
     Friend WithEvents rbDelDate As System.Windows.Forms.RadioButton
-    Friend WithEvents rbOrdDate As System.Windows.Forms.RadioButton
-    Friend WithEvents btnRefreshSOrds As System.Windows.Forms.Button
     Friend WithEvents Label69 As System.Windows.Forms.Label
-    Friend WithEvents cboxSOrdStatus As System.Windows.Forms.ComboBox
-    Friend WithEvents lblSOOrderCount As System.Windows.Forms.Label
-    Friend WithEvents dgOrders As System.Windows.Forms.DataGridView
     Friend WithEvents Label70 As System.Windows.Forms.Label
 
 End Class
-End Namespace

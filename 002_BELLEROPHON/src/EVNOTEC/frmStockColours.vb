@@ -4,27 +4,8 @@ Imports System.Data.OleDb
 Imports System.Drawing.Printing
 Imports IDAutomation.Windows.Forms.LinearBarCode
 
-Namespace Global.EVNOTEC
 Partial Public Class frmStockColours
     Inherits System.Windows.Forms.Form
-
-    Public myDad As frmEvnotec
-    Public frmStock As frmStockRecordsNew
-
-    ''' <summary>
-    ''' Holds the S3COLOURS SYSID of the colour being printed, for the PrintPage handler.
-    ''' </summary>
-    Private selColourID As Integer
-
-    ''' <summary>
-    ''' locationID is the SYSID of the s3STOCKLOCLEVEL row on screen. 0 means no location is shown.
-    ''' Previous and Next step relative to it.
-    ''' </summary>
-    Private locationID As Integer
-    Private locID As Integer
-    Private colID2 As Integer
-    Private f As frmStockVals
-    Private bLoading As Boolean
 
     Private Sub btnRemColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemColour.Click
 
@@ -504,19 +485,4 @@ Partial Public Class frmStockColours
 
 #End Region
 
-#Region " Form Variables"
-
-    Friend WithEvents grdViewColours As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents txtColourLevAtLoc As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtColourBay As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtColourRack As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtColourRow As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtColourBase As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents btnColourNextLoc As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents txtColourLocationMax As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents txtColourLocation As DevExpress.XtraEditors.TextEdit
-
-#End Region
-
 End Class
-End Namespace

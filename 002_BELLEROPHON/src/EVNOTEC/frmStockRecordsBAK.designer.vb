@@ -8,7 +8,6 @@ Imports DevExpress.XtraEditors.DXErrorProvider
 Imports DevExpress.Utils
 Imports DevExpress.XtraPrinting
 
-Namespace Global.EVNOTEC
 Partial Public Class frmStockRecordsBAK
     Inherits System.Windows.Forms.Form
 
@@ -1098,4 +1097,3 @@ Me.Label115.Cursor = System.Windows.Forms.Cursors.Hand
 End Sub
 
 End Class
-End Namespace

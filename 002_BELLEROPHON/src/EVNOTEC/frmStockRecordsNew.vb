@@ -2,67 +2,8 @@ Imports BELLEROPHON
 Imports DevExpress.XtraBars
 Imports System.IO
 
-Namespace Global.EVNOTEC
 Partial Public Class frmStockRecordsNew
     Inherits System.Windows.Forms.Form
-
-    Public myDad As frmEvnotec
-    Public frmColours As frmStockColours
-    Public frmRouting As frmStockRouting
-    Public frmDetails As frmStockDetails
-    Public frmStructure As frmStockStructure
-    Public newItem As String
-    ''' <summary>
-    ''' This is the stock ID of the item on screen, and structure, routing and colour copies write
-    ''' into it.
-    ''' </summary>
-    Public recordID As Integer
-    Public bLoading As Boolean
-    ''' <summary>
-    ''' bNewItem is True while the screen holds a blank new item, and cancelling clears it.
-    ''' </summary>
-    Public bNewItem As Boolean
-    Public bBulkCopy As Boolean
-
-    Friend WithEvents txtSDesc As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents btnUpdate As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents rbGrpNewItem As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents btnNext As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents rbTxtNewItem As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents rbBtnNewItem As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rbBtnImportCode As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rbBtnCopyCode As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents rbBtnUniqueCode As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents pbCopy As DevExpress.XtraEditors.ProgressBarControl
-    Friend WithEvents rbTxtCopyTo As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents rbTxtNewDesc As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents rbTxtDPower As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents rbGrpImportItem As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpCopyItemPricing As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpColoursCopy As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents btTxtColCopyProd As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents btBtnColCopy As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents btBtnRoutCopy As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents btTxtRoutCopyProd As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents brBtnStrucCopy As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents brTxtStrucCopyProd As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents rbGrpCopyItem As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents brBtnNewItemCancel As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents brProgBarBulkItemCopy As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents repForProgBarBulkItemCopy As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
-    Friend WithEvents rbGrpCopyItemByFile As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbChkRepProdBulkCopy As DevExpress.XtraBars.BarEditItem
-    Friend WithEvents repForBulkCopyReplaceProdType As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
-    Friend WithEvents repForGridSelectCSVBulkCopy As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Friend WithEvents rbTextBulkCopy As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents grdCBulkCopy As DevExpress.XtraGrid.GridControl
-    Friend WithEvents grdViewBulkCopy As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents lblRepProd As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents rbGrpColours2 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpColours3 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpColours4 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpColours5 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
-    Friend WithEvents rbGrpColours6 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
 
     Private Sub repForBulkCopyReplaceProdType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles repForBulkCopyReplaceProdType.CheckedChanged
         ' Checking here clears the replacement, and the other branch prompts for one. EditValue is
@@ -514,4 +455,3 @@ Partial Public Class frmStockRecordsNew
     End Sub
 
 End Class
-End Namespace

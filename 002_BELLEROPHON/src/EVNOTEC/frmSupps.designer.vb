@@ -1,5 +1,4 @@
 Imports BELLEROPHON
-Namespace Global.EVNOTEC
 Partial Class frmSupps
     Inherits DevExpress.XtraEditors.XtraForm
 
@@ -1132,4 +1131,3 @@ Me.ResumeLayout(False)
 
 End Sub
 End Class
-End Namespace

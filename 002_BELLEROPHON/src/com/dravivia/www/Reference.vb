@@ -23,7 +23,7 @@ Namespace com.dravivia.www
         
         Public Sub New()
             MyBase.New
-            Me.Url = Global.BELLEROPHON.My.MySettings.Default.BELLEROPHON_com_dravivia_www_Service1
+            Me.Url = Global.BELLEROPHON.My.Settings.BELLEROPHON_com_dravivia_www_Service1
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

@@ -1,0 +1,1 @@
+-- CreateCRMData: SQL script read through My.Resources.CreateCRMData

@@ -1,0 +1,1 @@
+-- CreateCRMTables: SQL script read through My.Resources.CreateCRMTables

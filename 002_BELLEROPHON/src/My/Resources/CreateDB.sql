@@ -1,0 +1,1 @@
+-- CreateDB: SQL script read through My.Resources.CreateDB

@@ -1,0 +1,1 @@
+-- CreateDefaultData: SQL script read through My.Resources.CreateDefaultData

@@ -1,0 +1,1 @@
+-- CreateHelpdeskData: SQL script read through My.Resources.CreateHelpdeskData

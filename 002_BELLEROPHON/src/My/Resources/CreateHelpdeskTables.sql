@@ -1,0 +1,1 @@
+-- CreateHelpdeskTables: SQL script read through My.Resources.CreateHelpdeskTables

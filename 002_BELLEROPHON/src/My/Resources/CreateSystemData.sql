@@ -1,0 +1,1 @@
+-- CreateSystemData: SQL script read through My.Resources.CreateSystemData

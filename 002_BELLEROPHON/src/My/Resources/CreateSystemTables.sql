@@ -1,0 +1,1 @@
+-- CreateSystemTables: SQL script read through My.Resources.CreateSystemTables

@@ -1,0 +1,1 @@
+-- CreateTables: SQL script read through My.Resources.CreateTables

@@ -1,0 +1,250 @@
+' Stand-in for Microsoft SQL Server, the part that the ADODB stand-in (stubs/ADODB) and the
+' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
+' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
+' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
+' names, T-SQL type names and DDL), binds values, and gives SQL Server's native error numbers.
+Imports System.Globalization
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports Npgsql
+Imports NpgsqlTypes
+
+Namespace SqlServerStandIn
+
+    Public NotInheritable Class TSql
+        Private Sub New()
+        End Sub
+
+        Private Const Opt As RegexOptions = RegexOptions.IgnoreCase Or RegexOptions.Multiline
+        ' PostgreSQL's reserved words: a [name] that is one stays quoted
+        Private Const Reserved As String = " all analyse analyze and any array as asc asymmetric authorization binary both case cast check collate collation column concurrently constraint create cross current_catalog current_date current_role current_schema current_time current_timestamp current_user default deferrable desc distinct do else end except false fetch for foreign freeze from full grant group having ilike in initially inner intersect into is isnull join lateral leading left like limit localtime localtimestamp natural not notnull null offset on only or order outer overlaps placing primary references returning right select session_user similar some symmetric table tablesample then to trailing true union unique user using variadic verbose when where window with "
+
+        ' Provider=sqloledb;Data Source=S;Initial Catalog=D;User ID=U;pwd=P: host S (this machine's
+        ' names: 127.0.0.1), database D in lower case (none or master: postgres), port $PGPORT or 5432.
+        ' Without a User ID (Integrated Security, Trusted_Connection): role $PGUSER (postgres), $PGPASSWORD.
+        Public Shared Function ConnectionString(oleDbString As String) As String
+            Dim host = "", db = "", user = "", pwd = "", timeout = ""
+            For Each part In oleDbString.Split(";"c)
+                Dim i = part.IndexOf("="c)
+                If i < 0 Then Continue For
+                Dim v = part.Substring(i + 1).Trim()
+                Select Case part.Substring(0, i).Trim().ToLowerInvariant()
+                    Case "provider"
+                        If Not v.ToLowerInvariant().StartsWith("sql") Then Throw New ArgumentException("Provider cannot be found. It may not be properly installed. (" & v & ")")
+                    Case "data source", "server", "address", "addr"
+                        host = v
+                    Case "initial catalog", "database"
+                        db = v
+                    Case "user id", "uid", "user"
+                        user = v
+                    Case "password", "pwd"
+                        pwd = v
+                    Case "connect timeout", "connection timeout", "timeout"
+                        timeout = v
+                End Select
+            Next
+            host = Regex.Replace(host, "^tcp:|[\\,].*$", "", RegexOptions.IgnoreCase)
+            If host = "" OrElse host = "." OrElse host.Equals("(local)", StringComparison.OrdinalIgnoreCase) OrElse
+               host.Equals("localhost", StringComparison.OrdinalIgnoreCase) OrElse
+               host.Equals(Environment.MachineName, StringComparison.OrdinalIgnoreCase) Then host = "127.0.0.1"
+            Dim b As New NpgsqlConnectionStringBuilder()
+            b.Host = host
+            b.Port = CInt(If(Environment.GetEnvironmentVariable("PGPORT"), "5432"))
+            b.Database = If(db = "" OrElse db.Equals("master", StringComparison.OrdinalIgnoreCase), "postgres", db.ToLowerInvariant())
+            If user = "" Then
+                b.Username = If(Environment.GetEnvironmentVariable("PGUSER"), "postgres")
+                pwd = Environment.GetEnvironmentVariable("PGPASSWORD")
+            Else
+                b.Username = user
+            End If
+            If pwd <> "" Then b.Password = pwd
+            b.SearchPath = "dbo,public,pg_catalog"
+            If timeout <> "" Then b.Timeout = CInt(timeout)
+            Return b.ConnectionString
+        End Function
+
+        Public Shared Function Open(oleDbString As String) As NpgsqlConnection
+            Dim c As New NpgsqlConnection(ConnectionString(oleDbString))
+            c.Open()
+            Return c
+        End Function
+
+        ' A command for the T-SQL text sql with the values of its ? placeholders, on session conn.
+        ' A leading USE db switches conn to that database.
+        Public Shared Function Command(conn As NpgsqlConnection, sql As String, values As IList, timeout As Integer) As NpgsqlCommand
+            Dim db As String = Nothing
+            Dim text = Translate(sql, db)
+            If db IsNot Nothing Then conn.ChangeDatabase(db)
+            If text.Trim(" "c, ";"c, ControlChars.Cr, ControlChars.Lf, ControlChars.Tab) = "" Then text = "SELECT NULL WHERE FALSE"
+            Dim cmd As New NpgsqlCommand(text, conn)
+            If timeout > 0 Then cmd.CommandTimeout = timeout
+            If values IsNot Nothing Then Bind(cmd, values)
+            Return cmd
+        End Function
+
+        ' Binds values to @p1, @p2, ... Text and whole numbers go untyped, so that the server reads them
+        ' as the column or operand they meet wants (as SQL Server converts); the rest by their type.
+        Public Shared Sub Bind(cmd As NpgsqlCommand, values As IList)
+            For k = 0 To values.Count - 1
+                Dim v = values(k), name = "p" & (k + 1)
+                If v Is Nothing OrElse IsDBNull(v) Then
+                    cmd.Parameters.Add(New NpgsqlParameter(name, NpgsqlDbType.Unknown) With {.Value = DBNull.Value})
+                ElseIf TypeOf v Is Boolean OrElse TypeOf v Is DateTime OrElse TypeOf v Is Byte() OrElse TypeOf v Is Guid OrElse TypeOf v Is TimeSpan OrElse
+                       ((TypeOf v Is Double OrElse TypeOf v Is Single OrElse TypeOf v Is Decimal) AndAlso Math.Truncate(CDbl(v)) <> CDbl(v)) Then
+                    cmd.Parameters.Add(New NpgsqlParameter(name, v))
+                Else
+                    cmd.Parameters.Add(New NpgsqlParameter(name, NpgsqlDbType.Unknown) With {.Value = Convert.ToString(v, CultureInfo.InvariantCulture)})
+                End If
+            Next
+        End Sub
+
+        ' SQL Server's number for an error: no database 4060, login failed 18456, no server 17, ...
+        Public Shared Function NativeError(ex As Exception) As Integer
+            Dim pg = TryCast(ex, PostgresException)
+            If pg Is Nothing Then Return If(TypeOf ex Is NpgsqlException OrElse TypeOf ex Is Net.Sockets.SocketException OrElse TypeOf ex Is TimeoutException, 17, 0)
+            Select Case pg.SqlState
+                Case "3D000" : Return 4060
+                Case "28000", "28P01" : Return 18456
+                Case "42P01" : Return 208
+                Case "42703" : Return 207
+                Case "42601" : Return 102
+                Case "23505" : Return 2627
+                Case "23502" : Return 515
+                Case "23503" : Return 547
+                Case "22P02", "22007", "22008" : Return 245
+                Case Else : Return 50000
+            End Select
+        End Function
+
+        ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
+        Public Shared Function Translate(sql As String, ByRef useDb As String) As String
+            Dim lits As New List(Of String), sb As New StringBuilder(), n = 0, i = 0
+            ' string literals are set aside, [names] made PostgreSQL's, comments dropped
+            Do While i < sql.Length
+                Dim c = sql(i), nx = If(i + 1 < sql.Length, sql(i + 1), ChrW(0))
+                If c = "'"c OrElse c = """"c OrElse c = "["c Then
+                    Dim q = If(c = "["c, "]"c, c), j = i + 1
+                    Do While j < sql.Length
+                        If sql(j) = q Then
+                            If j + 1 < sql.Length AndAlso sql(j + 1) = q Then j += 1 Else Exit Do
+                        End If
+                        j += 1
+                    Loop
+                    Dim body = sql.Substring(i + 1, Math.Min(j, sql.Length) - i - 1)
+                    If c = "["c Then
+                        sb.Append(Ident(body.Replace("]]", "]")))
+                    Else
+                        sb.Append(ChrW(1) & lits.Count & ChrW(2))
+                        lits.Add(c & body & c)
+                    End If
+                    i = j + 1
+                ElseIf c = "-"c AndAlso nx = "-"c Then
+                    Do While i < sql.Length AndAlso sql(i) <> ControlChars.Lf : i += 1 : Loop
+                ElseIf c = "/"c AndAlso nx = "*"c Then
+                    Dim j = sql.IndexOf("*/", i + 2, StringComparison.Ordinal)
+                    i = If(j < 0, sql.Length, j + 2)
+                    sb.Append(" "c)
+                ElseIf c = "?"c Then
+                    n += 1
+                    sb.Append("@p" & n)
+                    i += 1
+                Else
+                    sb.Append(c)
+                    i += 1
+                End If
+            Loop
+            Dim s = Regex.Replace(sb.ToString(), "\bN(?=\x01)", "", Opt)
+            s = Regex.Replace(s, "@@(\w+)", Function(m) "tsql_" & m.Groups(1).Value.ToLowerInvariant() & "()")
+            s = Regex.Replace(s, "(^|;)\s*SET\s+(ANSI_\w+|QUOTED_IDENTIFIER|NOCOUNT|ARITHABORT|XACT_ABORT|CONCAT_NULL_YIELDS_NULL|NUMERIC_ROUNDABORT|IDENTITY_INSERT\s+\S+)\s+(ON|OFF)\b\s*;?", "$1", Opt)
+            Dim use = Regex.Match(s, "^\s*USE\s+([^\s;]+)\s*;?", RegexOptions.IgnoreCase)
+            If use.Success Then
+                useDb = use.Groups(1).Value.Trim(""""c).ToLowerInvariant()
+                s = s.Substring(use.Length)
+            End If
+            s = Regex.Replace(s, "^\s*EXEC(UTE)?\s+([\w.""]+)\s*(.*?)[\s;]*$", "SELECT * FROM $2($3)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            s = Regex.Replace(s, "\bINSERT\s+(?!INTO\b)(?=[\w.""]+\s*(\(|VALUES\b|SELECT\b))", "INSERT INTO ", Opt)
+            s = Regex.Replace(s, "\bDELETE\s+(?!FROM\b)(?=[\w.""]+\s*(WHERE\b|;|$))", "DELETE FROM ", Opt)
+            s = Regex.Replace(s, "\b(DATEDIFF|DATEADD|DATEPART|DATENAME)\s*\(\s*([A-Za-z]+)\s*,", "$1('$2',", Opt)
+            ' CONVERT(type, x[, style]) -> CAST(x AS type), the innermost first
+            Dim ms = Regex.Matches(s, "\bCONVERT\s*\(", Opt)
+            For k = ms.Count - 1 To 0 Step -1
+                Dim e As Integer, a = Args(s, ms(k).Index + ms(k).Length, e)
+                If a.Count < 2 Then Continue For
+                Dim x = If(a.Count > 2, "tsql_style(" & a(1) & ", " & a(2) & ")", a(1))
+                s = s.Substring(0, ms(k).Index) & "CAST(" & x & " AS " & a(0) & ")" & s.Substring(Math.Min(e + 1, s.Length))
+            Next
+            ' types
+            s = Regex.Replace(s, "\bn?varchar\s*\(\s*max\s*\)", "text", Opt)
+            s = Regex.Replace(s, "\bvarbinary\b(\s*\(\s*(max|\d+)\s*\))?", "bytea", Opt)
+            s = Regex.Replace(s, "\bnvarchar\b", "varchar", Opt)
+            s = Regex.Replace(s, "\bnchar\b", "char", Opt)
+            s = Regex.Replace(s, "\bntext\b", "text", Opt)
+            s = Regex.Replace(s, "\bAS\s+bit\b", "AS boolean", Opt)
+            ' DDL: IDENTITY, text without regard to case, SQL Server's storage options
+            If Regex.IsMatch(s, "\b(CREATE|ALTER)\s+TABLE\b", Opt) Then
+                s = Regex.Replace(s, "\b(numeric|decimal)\s*\(\s*\d+\s*(,\s*0\s*)?\)(?=\s+IDENTITY\b)", "bigint", Opt)
+                s = Regex.Replace(s, "\bIDENTITY\s*\(\s*(-?\d+)\s*,\s*(-?\d+)\s*\)", "GENERATED BY DEFAULT AS IDENTITY (START WITH $1 INCREMENT BY $2)", Opt)
+                s = Regex.Replace(s, "\bIDENTITY\b(?!\s*\()", "GENERATED BY DEFAULT AS IDENTITY", Opt)
+                s = Regex.Replace(s, "\bbit\b(?=\s*([,)]|$|NULL\b|NOT\b|DEFAULT\b|CONSTRAINT\b))", "boolean", Opt)
+                s = Regex.Replace(s, "\b(varchar|char|text|character varying|character)\b(\s*\(\s*\d+\s*\))?(?=\s*([,)]|$|NULL\b|NOT\b|DEFAULT\b|COLLATE\b|PRIMARY\b|UNIQUE\b|CONSTRAINT\b))", "citext", Opt)
+                s = Regex.Replace(s, "\b(NON)?CLUSTERED\b|\bCOLLATE\s+\w+|\bWITH\s*\(\s*PAD_INDEX[^)]*\)|\b(TEXTIMAGE_)?ON\s+""primary""", "", Opt)
+                s = Regex.Replace(s, "\b(PRIMARY\s+KEY|UNIQUE)\s*\(([^()]*)\)", Function(m) m.Groups(1).Value & " (" & Regex.Replace(m.Groups(2).Value, "\s+(ASC|DESC)\b", "", Opt) & ")", Opt)
+                s = Regex.Replace(s, "\bALTER\s+TABLE\s+(\S+)\s+ADD\s+(CONSTRAINT\s+\S+\s+)?DEFAULT\s+(.+?)\s+FOR\s+(\S+)", "ALTER TABLE $1 ALTER COLUMN $4 SET DEFAULT $3", Opt)
+            End If
+            ' SELECT TOP n ... -> SELECT ... LIMIT n, at the end of that SELECT
+            ms = Regex.Matches(s, "\bSELECT(\s+DISTINCT)?\s+TOP\s*(\(\s*(\d+)\s*\)\s*|(\d+)\s+)(PERCENT\b)?", Opt)
+            For k = ms.Count - 1 To 0 Step -1
+                Dim m = ms(k), rest = s.Substring(m.Index + m.Length), e = 0, depth = 0
+                Do While e < rest.Length
+                    If rest(e) = "("c Then
+                        depth += 1
+                    ElseIf rest(e) = ")"c Then
+                        If depth = 0 Then Exit Do
+                        depth -= 1
+                    ElseIf rest(e) = ";"c AndAlso depth = 0 Then
+                        Exit Do
+                    End If
+                    e += 1
+                Loop
+                Dim limit = If(m.Groups(5).Success, "", " LIMIT " & m.Groups(3).Value & m.Groups(4).Value & " ")
+                s = s.Substring(0, m.Index) & "SELECT" & m.Groups(1).Value & " " & rest.Substring(0, e) & limit & rest.Substring(e)
+            Next
+            ' T-SQL runs statements one after another without ";"
+            ms = Regex.Matches(s, "\b(INSERT|UPDATE|DELETE)\b", Opt)
+            For k = ms.Count - 1 To 0 Step -1
+                Dim before = s.Substring(0, ms(k).Index)
+                If before.Split("("c).Length <> before.Split(")"c).Length OrElse before.Trim() = "" OrElse
+                   Regex.IsMatch(before, "(\b(ON|FOR|AFTER|BEFORE|OF|OR|INSTEAD|GRANT|REVOKE)|[,(;])\s*$", RegexOptions.IgnoreCase) Then Continue For
+                s = before & "; " & s.Substring(ms(k).Index)
+            Next
+            Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
+        End Function
+
+        ' [name]: as it is where PostgreSQL takes it bare (it folds it to lower case), else quoted in lower case
+        Private Shared Function Ident(name As String) As String
+            If Regex.IsMatch(name, "^[A-Za-z_][A-Za-z0-9_]*$") AndAlso Not Reserved.Contains(" " & name.ToLowerInvariant() & " ") Then Return name
+            Return """" & name.ToLowerInvariant().Replace("""", """""") & """"
+        End Function
+
+        ' the arguments of a call whose "(" ends at start; e is set to its ")"
+        Private Shared Function Args(s As String, start As Integer, ByRef e As Integer) As List(Of String)
+            Dim r As New List(Of String), depth = 0, from = start
+            e = start
+            Do While e < s.Length
+                Dim c = s(e)
+                If c = "("c Then
+                    depth += 1
+                ElseIf c = ")"c AndAlso depth > 0 Then
+                    depth -= 1
+                ElseIf (c = ")"c OrElse c = ","c) AndAlso depth = 0 Then
+                    r.Add(s.Substring(from, e - from).Trim())
+                    from = e + 1
+                    If c = ")"c Then Exit Do
+                End If
+                e += 1
+            Loop
+            Return r
+        End Function
+    End Class
+
+End Namespace
