@@ -29,6 +29,7 @@ Partial Public Class DRAVONEXScheduler
     Private _Lvl3Desc As String
     Private _FullDataSet As DataSet
     Private _ConDataTable As DataTable
+    Private detailLvl As String
 
     ''' <summary>
     ''' Checked is set before any refresh so that refreshweek lays out all seven grids. If this

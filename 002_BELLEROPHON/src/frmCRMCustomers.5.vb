@@ -25,7 +25,7 @@ Partial Public Class frmCRMCustomers
             ReDim arrSTATUS(myRS.RecordCount)
             For i = 0 To myRS.RecordCount - 1
                 arrSTATUS(i).SYSID = myRS.Fields("SYSID").Value
-                arrSTATUS(i).STATUS = myRS.Fields("STATUS").Value
+                arrSTATUS(i).DESC = myRS.Fields("STATUS").Value
 
                 'Add the Status To the ComboBox
                 myComboxBox.Items.Add(myRS.Fields("STATUS").Value)

@@ -1566,7 +1566,7 @@ Public Class frmCRMFlowChart
     ''' empty or not a number.
     ''' </summary>
     Private Sub cbTextSize_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cbTextSize.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             If CSng(cbTextSize.Text) > 15 Then
                 cMsgBoxOK("OK", "The font size you've entered is too big please reduce it to below 15.", "Font Size Too Big", True, True)
             Else
@@ -1607,7 +1607,7 @@ Public Class frmCRMFlowChart
             ' if it is a number: it goes through
             Exit Sub
         End If
-        If e.KeyChar = Chr(Keys.Back) Then
+        If e.KeyChar = Chr(System.Windows.Forms.Keys.Back) Then
             ' if it is a backspace: it goes through
             Exit Sub
         End If

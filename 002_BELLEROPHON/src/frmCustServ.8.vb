@@ -17,7 +17,7 @@ Partial Public Class frmCustServ
     Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
         'To add mouseover help to the controls on the form - searches recursively,
         'For each control
-        Dim myCont As Control
+        Dim myCont As System.Windows.Forms.Control
         For Each myCont In ParentCont.Controls
             'Has it got any child controls?
             Dim bChild As Boolean = myCont.Controls.Count > 0

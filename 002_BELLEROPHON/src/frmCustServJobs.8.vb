@@ -29,7 +29,7 @@ Partial Public Class frmCustServJobs
                 ' this department are skipped.
                 If Not myTestResult Is Nothing Then
 
-                    Dim blnDefault As Boolean = teldeVikCode.FixNullBool(myTestResult)
+                    Dim blnDefault As Boolean = s3GBCode.FixNullBool(myTestResult)
                     ' Only a main category flagged bDEFAULT drives the estimated completion date.
                     If blnDefault = True Then
                         myCommand = "SELECT SYSHELPDESKMAIN FROM agHELPDESKMAIN WHERE sDESC=? AND iDEPTID=" & myDeptID.ToString
@@ -128,8 +128,8 @@ Partial Public Class frmCustServJobs
             Dim strFinalMessage As String = ""
             ' The comparison is against the job's focused grid row. FixNull lets an empty database
             ' value count as "".
-            If txtJobDesc.Text <> teldeVikCode.FixNull(myDRV("Job Desc")) Then
-                If (teldeVikCode.FixNull(myDRV("Job Desc")) = "") Then
+            If txtJobDesc.Text <> s3GBCode.FixNull(myDRV("Job Desc")) Then
+                If (s3GBCode.FixNull(myDRV("Job Desc")) = "") Then
                     myMessage = "Added the Job Description " & txtJobDesc.Text
                     strFinalMessage = "(" & Format(Now, cnstDTBOUTFORMAT) & " at " & Format(Now, "HH:mm") & ")-" & UCase(GetUser) & " " & myMessage
                     memoNotes.Text = memoNotes.Text & strFinalMessage & vbNewLine
@@ -209,7 +209,7 @@ Partial Public Class frmCustServJobs
             myUser = myexec.ExecuteScalar
         Catch ex As Exception
             ' When the lookup fails, a message is shown and an empty name is returned.
-            teldeVikCode.cMsgBoxOK("Ok", "User Name Not Found.", "Error", False, False)
+            s3GBCode.cMsgBoxOK("Ok", "User Name Not Found.", "Error", False, False)
         End Try
         Return myUser
     End Function

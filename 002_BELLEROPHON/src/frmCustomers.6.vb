@@ -469,7 +469,7 @@ Partial Public Class frmCustomers
             ' example, 4 statuses fill indexes 0 to 3 of 5 slots.
             For r = 0 To myRedSet.RecordCount - 1	'For the number of reords found, loop though..
                 arrSTATUS(r).SYSID = CType(myRedSet.Fields("SYSID").Value, Long)
-                arrSTATUS(r).b = myRedSet.Fields("STATUS").Value
+                arrSTATUS(r).DESC = myRedSet.Fields("STATUS").Value
                 myComboxBox.Items.Add(myRedSet.Fields("STATUS").Value)
                 myRedSet.MoveNext()			    'And move on to the next record.
             Next					                'Get next record, increment counter, jump to top of loop...

@@ -7,7 +7,7 @@ Partial Public Class frmExpectedDels
 
     Private Sub ItterateControls(ParentCont As System.Windows.Forms.Control)
 
-        For Each ctrl As Control In ParentCont.Controls
+        For Each ctrl As System.Windows.Forms.Control In ParentCont.Controls
             ' Nested controls get the handler too, and each container also receives one below.
             If ctrl.Controls.Count > 0 Then
                 ItterateControls(ctrl)

@@ -255,7 +255,7 @@ Partial Public Class frmGoodsIn
     Private Sub PrintLabel()
         Try
 
-            Dim myPrint As New Drawing.Printing.PrintDocument
+            Dim myPrint As New System.Drawing.Printing.PrintDocument
             myPrint.DocumentName = "Printing a Barcode"
             ' PaperSize takes hundredths of an inch, so this page is 2.76 by 2.68 inches, about 70
             ' by 68 mm.

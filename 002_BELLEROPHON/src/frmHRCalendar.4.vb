@@ -53,7 +53,7 @@ Partial Public Class frmHRCalendar
                     ' bottom.
                     If s3GBCode.FixNull(myPrevMonth) = "December" Then
                         e.Info.DisplayText = (CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Year + 1).ToString()
-                        e.Info.Appearance.Font = New Drawing.Font(e.Info.Appearance.Font.FontFamily.Name, e.Info.Appearance.Font.Size + 1, FontStyle.Bold, GraphicsUnit.Point)
+                        e.Info.Appearance.Font = New System.Drawing.Font(e.Info.Appearance.Font.FontFamily.Name, e.Info.Appearance.Font.Size + 1, FontStyle.Bold, GraphicsUnit.Point)
                     Else
                         e.Info.DisplayText = "December"
                     End If

@@ -18,7 +18,7 @@ Partial Public Class frmHRMaintHours
     ''' the day.
     ''' </summary>
     Private Sub timeEditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timeStartMonday.EditValueChanged, timeFinMonday.EditValueChanged, timeStartTuesday.EditValueChanged, timeFinTuesday.EditValueChanged, timeStartWednesday.EditValueChanged, timeFinWednesday.EditValueChanged, timeStartThursday.EditValueChanged, timeFinThursday.EditValueChanged, timeStartFriday.EditValueChanged, timeFinFriday.EditValueChanged, timeStartSaturday.EditValueChanged, timeFinSaturday.EditValueChanged, timeStartSunday.EditValueChanged, timeFinSunday.EditValueChanged, timeLunchStartFriday.EditValueChanged, timeLunchFinFriday.EditValueChanged, timeLunchStartWednesday.EditValueChanged, timeLunchFinWednesday.EditValueChanged, timeLunchStartThursday.EditValueChanged, timeLunchFinThursday.EditValueChanged, timeLunchStartMonday.EditValueChanged, timeLunchFinMonday.EditValueChanged, timeLunchStartSaturday.EditValueChanged, timeLunchFinSaturday.EditValueChanged, timeLunchStartSunday.EditValueChanged, timeLunchFinSunday.EditValueChanged, timeLunchStartTuesday.EditValueChanged, timeLunchFinTuesday.EditValueChanged
-        If teldeVikCode.FixNull(sender.name) <> "" And Not blnLoading Then
+        If s3GBCode.FixNull(sender.name) <> "" And Not blnLoading Then
             Dim pnlDay As DevExpress.XtraEditors.PanelControl = Nothing
             ' Characters 5 to 7 follow "time". The prefix length sets where the day starts: in
             ' "timeLunchFinFriday" the prefix is 12 characters, so Mid(..., 13) gives "Friday" and

@@ -135,6 +135,97 @@ Partial Public Class frmHRSched
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The view button names the other view: while it reads "View Current Courses" the grid lists
+    ''' the courses that can be scheduled, otherwise the scheduled course events (those outside a
+    ''' plan), which the calendar also shows.
+    ''' </summary>
+    Private Sub LoadCourseSched()
+        Dim myDT As New DataTable("Courses")
+        Try
+            gridviewSchedCourses.Columns.Clear()
+            schedStoreCourses.Appointments.Clear()
+            If bttnCourseView.Text = "View Current Courses" Then
+                mySQLString = "SELECT SYSHRTRAININGCOURSES, sCOURSENAME AS [Course Name], sDESC AS [Description] FROM agHRTRAININGCOURSES WHERE iLEVELS<>-1"
+            Else
+                mySQLString = "SELECT agHRTRAININGEVENTS.SYSHRTRAININGEVENTS, agHRTRAININGEVENTS.iCOURSEID, agHRTRAININGCOURSES.sCOURSENAME AS [Course Name], agHRTRAININGEVENTS.dSTART AS Start, agHRTRAININGEVENTS.dEND AS [End], agHRTRAININGEVENTS.bPAYED, agHRTRAININGCOURSES.iDEPARTMENTS, agHRTRAININGCOURSES.iPREREQ FROM agHRTRAININGEVENTS LEFT OUTER JOIN agHRTRAININGCOURSES ON agHRTRAININGEVENTS.iCOURSEID = agHRTRAININGCOURSES.SYSHRTRAININGCOURSES WHERE agHRTRAININGEVENTS.iPLANID IS NULL"
+            End If
+            Dim myDA As New OleDb.OleDbDataAdapter(mySQLString, myDad.myOleConnection)
+            myDA.Fill(myDT)
+            gridSchedCourses.DataSource = myDT
+            ' Only the name, description and dates are shown; the keys stay in the rows.
+            For Each myCol As DataColumn In myDT.Columns
+                If Not gridviewSchedCourses.Columns(myCol.ColumnName) Is Nothing Then
+                    gridviewSchedCourses.Columns(myCol.ColumnName).Visible = (myCol.ColumnName = "Course Name" Or myCol.ColumnName = "Description" Or myCol.ColumnName = "Start" Or myCol.ColumnName = "End")
+                End If
+            Next
+            If myDT.Columns.Contains("SYSHRTRAININGEVENTS") Then AddAppointments(schedStoreCourses, myDT.Rows)
+        Catch ex As Exception
+            cMsgBoxOK("OK", "There Was An Error Loading The Courses", "Error", False, False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' As LoadCourseSched: "View Current Plans" lists the plans that can be scheduled, otherwise one
+    ''' row per scheduled occurrence of a plan. The plan's courses follow the focused row.
+    ''' </summary>
+    Private Sub LoadPlanSched()
+        Dim myDT As New DataTable("Plans")
+        Try
+            gridviewSchedPlans.Columns.Clear()
+            schedStorePlans.Appointments.Clear()
+            If bttnPlanView.Text = "View Current Plans" Then
+                mySQLString = "SELECT SYSHRTRAININGPLANS, sPLANNAME AS [Plan Name], sDESC AS [Description] FROM agHRTRAININGPLANS"
+            Else
+                mySQLString = "SELECT DISTINCT agHRTRAININGPLANS.SYSHRTRAININGPLANS, agHRTRAININGPLANS.sPLANNAME AS [Plan Name], agHRTRAININGEVENTS.iOCCURENCE FROM agHRTRAININGEVENTS INNER JOIN agHRTRAININGPLANS ON agHRTRAININGEVENTS.iPLANID = agHRTRAININGPLANS.SYSHRTRAININGPLANS"
+            End If
+            Dim myDA As New OleDb.OleDbDataAdapter(mySQLString, myDad.myOleConnection)
+            myDA.Fill(myDT)
+            gridSchedPlans.DataSource = myDT
+            If gridviewSchedPlans.Columns.Count > 0 Then
+                gridviewSchedPlans.Columns("SYSHRTRAININGPLANS").Visible = False
+            End If
+            RefreshPlanCourses()
+        Catch ex As Exception
+            cMsgBoxOK("OK", "There Was An Error Loading The Plans", "Error", False, False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the scheduled courses listed in the plan course grid on the plan calendar.
+    ''' </summary>
+    Private Sub PopPlanScheduler()
+        schedStorePlans.Appointments.Clear()
+        Dim myDT As DataTable = TryCast(gridSchedPlanCourses.DataSource, DataTable)
+        If Not myDT Is Nothing Then AddAppointments(schedStorePlans, myDT.Rows)
+    End Sub
+
+    ''' <summary>
+    ''' One appointment per event row with both dates set, with the event key in its Description as
+    ''' the grid and calendar handlers expect.
+    ''' </summary>
+    Private Sub AddAppointments(ByVal myStore As SchedulerStorage, ByVal myRows As DataRowCollection)
+        For Each myRow As DataRow In myRows
+            If Not myRow("Start") Is DBNull.Value And Not myRow("End") Is DBNull.Value Then
+                Dim a As Appointment = myStore.CreateAppointment(AppointmentType.Normal)
+                a.Start = CDate(myRow("Start"))
+                a.End = CDate(myRow("End"))
+                a.Subject = FixNull(myRow("Course Name"))
+                a.Description = myRow("SYSHRTRAININGEVENTS").ToString
+                myStore.Appointments.Add(a)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the courses, plans and special dates when the screen is opened again.
+    ''' </summary>
+    Public Sub RefreshData()
+        LoadCourseSched()
+        LoadPlanSched()
+        PopSpecialDates()
+    End Sub
+
     ' Procedure used to provide help for this screen
     Private Sub DoHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim stext As String

@@ -335,7 +335,7 @@ Partial Public Class frmHRStaffDetail
         Catch ex As Exception
             ' This runs when a named editor is not found or a value cannot be converted. The edit
             ' itself still goes through.
-            teldeVikCode.cMsgBoxOK("OK", "There Was An Error Updating Staff Hours", "Error", False, False)
+            s3GBCode.cMsgBoxOK("OK", "There Was An Error Updating Staff Hours", "Error", False, False)
         End Try
     End Sub
 
@@ -360,15 +360,15 @@ Partial Public Class frmHRStaffDetail
             ' A start date is needed only when arrStaffSched holds two or more weeks, so a
             ' one-week pattern saves without a date. With And, both sides are always evaluated.
             If arrStaffSched.Count > 1 And dateWeek.EditValue Is Nothing Then
-                teldeVikCode.cMsgBoxOK("OK", "Please select a pattern start date.", "Start Date", False, False)
+                s3GBCode.cMsgBoxOK("OK", "Please select a pattern start date.", "Start Date", False, False)
             Else
                 SaveSched()
                 ' This is shown only when SaveSched returns without throwing. Any exception shows
                 ' the error message instead.
-                teldeVikCode.cMsgBoxOK("OK", "Save Successful", "Job Schedule", False, False)
+                s3GBCode.cMsgBoxOK("OK", "Save Successful", "Job Schedule", False, False)
             End If
         Catch ex As Exception
-            teldeVikCode.cMsgBoxOK("OK", "There was ana error updating the staff schedule.", "Error", False, False)
+            s3GBCode.cMsgBoxOK("OK", "There was ana error updating the staff schedule.", "Error", False, False)
         End Try
     End Sub
 

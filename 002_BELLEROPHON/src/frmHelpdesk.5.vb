@@ -17,8 +17,8 @@ Partial Public Class frmHelpdesk
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         'This subroutine holds the timer event which is set to occur every second.
-        lblTime.Text = Format(Now, "HH:mm")
-        lblDate.Text = Format(Now, "dd/MM/yyyy")
+        lblTime.Text = Strings.Format(Now, "HH:mm")
+        lblDate.Text = Strings.Format(Now, "dd/MM/yyyy")
     End Sub
 
     ''' <summary>
@@ -32,7 +32,7 @@ Partial Public Class frmHelpdesk
         'check to ensure the text box is not blank
         If Not txtAddNotes.Text = "" Then
             'make up the user name and time
-            myName = "(" & Format(Now(), "dd/MM/yyyy") & " at " & Format(Now, "HH:mm") & ")-" & UCase(GetUsername) & ": " & txtAddNotes.Text
+            myName = "(" & Strings.Format(Now(), "dd/MM/yyyy") & " at " & Strings.Format(Now, "HH:mm") & ")-" & UCase(GetUsername) & ": " & txtAddNotes.Text
             'add to Curren Notes text box
             myNote = CStr(myName)
             'adds the notes and a return carriage to the Current Details textbox
@@ -58,8 +58,8 @@ Partial Public Class frmHelpdesk
         Dim myUserName As String
 
         pNew.Visible = True                                     'Show New Panel
-        lblTime.Text = Format(Now, "HH:mm")                     'Show Time on New Panel
-        lblDate.Text = Format(Now, "dd/MM/yyyy")                'Show Date on New Panel
+        lblTime.Text = Strings.Format(Now, "HH:mm")                     'Show Time on New Panel
+        lblDate.Text = Strings.Format(Now, "dd/MM/yyyy")                'Show Date on New Panel
         pView.Visible = False                                   'Hide View Panel
         pPrintJob.Visible = False                               'Hide Print Panel                    
         pListOpts.Visible = True
@@ -73,7 +73,7 @@ Partial Public Class frmHelpdesk
         lblLoggedBy.Text = UCase(myUserName)                    'Set Logged By to user logged in 
         ' Going through the formatted string drops the time part, so the estimated completion date
         ' starts as today at midnight.
-        dtpEstCompDate.Value = Format(Now, "dd/MM/yyyy")        'Set estimated comp date to todays date
+        dtpEstCompDate.Value = Strings.Format(Now, "dd/MM/yyyy")        'Set estimated comp date to todays date
         cboxRequestFrom.Focus()
     End Sub
 
@@ -253,13 +253,13 @@ Partial Public Class frmHelpdesk
                 myQuery += "(" & myJobNo & ",'"
                 'TIME
                 myQuery += lblTime.Text & _
-                "','" & Format(CDate(lblDate.Text), "MM/dd/yyyy") & "',"    'DATE
+                "','" & Strings.Format(CDate(lblDate.Text), "MM/dd/yyyy") & "',"    'DATE
                 'REQUEST FROM
                 myQuery += myRequestFromID.ToString & ","
                 'SYSTEM TYPE, AFFECTED SYSTEM, JOB TYPE
                 myQuery += mySystemTypeID.ToString & "," & myAffectedSystemID.ToString & "," & myJobTypeID.ToString
                 'ESTIMATED TIME TO COMPLETION
-                myQuery += ",'" & Format(dtpEstCompDate.Value, "MM/dd/yyyy") & "',"
+                myQuery += ",'" & Strings.Format(dtpEstCompDate.Value, "MM/dd/yyyy") & "',"
                 'DAYS TO COMPLETION, PRIORITY
                 myQuery += myPriorityID.ToString & "," & myPriorityID.ToString
                 'GIVEN TO
@@ -269,7 +269,7 @@ Partial Public Class frmHelpdesk
                 'LOG BY
                 myQuery += Str(myDad.UserId) & "," & Str(myDad.UserId) 'Logged By, Last Update By
                 'LAST DATE / TIME
-                myQuery += ",'" & Format(CDate(lblDate.Text), "MM/dd/yyyy") & "','" & lblTime.Text _
+                myQuery += ",'" & Strings.Format(CDate(lblDate.Text), "MM/dd/yyyy") & "','" & lblTime.Text _
                 & "')"
 
                 myCmd.CommandText = myQuery
@@ -561,8 +561,8 @@ Partial Public Class frmHelpdesk
 
         Try
             myID = 0
-            myTime = Format(Now, "HH:mm")
-            myDate = Format(Now, "MM/dd/yyyy")
+            myTime = Strings.Format(Now, "HH:mm")
+            myDate = Strings.Format(Now, "MM/dd/yyyy")
             'Insert job ID and date time record onto table
             myCMD1 = New System.Data.OleDb.OleDbCommand("INSERT INTO s3ITHELPSEED (sIDDate,sIDTime) VALUES ('" & myDate & "','" & myTime & "')", myMain.myOleConnection)
             'Get id number of row inserted

@@ -43,7 +43,7 @@ Partial Public Class frmHelpdesk
                     arrJOBTYPE(i).SYSID = CnGBR.Fields("SYSID").Value
                     arrJOBTYPE(i).hJOBTYPE = CnGBR.Fields("hJOBTYPE").Value
                     arrJOBTYPE(i).hTYPE = CnGBR.Fields("hTYPE").Value
-                    myCboxName.Items.Add(Trim(arrJOBTYPE(i).hJOBTYPE))
+                    myCboxName.Items.Add(Strings.Trim(arrJOBTYPE(i).hJOBTYPE))
                     CnGBR.MoveNext()
                 Next
             End If

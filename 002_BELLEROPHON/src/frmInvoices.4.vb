@@ -33,11 +33,11 @@ Partial Public Class frmInvoices
                     lines.SubItems.Add(rs("iDESC").Value)
                     ' GetLine turns this text back into a date with the current culture, so the
                     ' two must agree on day-first order.
-                    lines.SubItems.Add(Format(rs("iPAYMENTDATE").Value, "dd/MM/yyyy"))
+                    lines.SubItems.Add(Strings.Format(rs("iPAYMENTDATE").Value, "dd/MM/yyyy"))
                     lines.SubItems.Add(rs("FORENAME").Value + " " + rs("SURNAME").Value)
-                    lines.SubItems.Add(Format(rs("iDATEADDED").Value, "dd/MM/yyyy HH:mm"))
+                    lines.SubItems.Add(Strings.Format(rs("iDATEADDED").Value, "dd/MM/yyyy HH:mm"))
                     lines.SubItems.Add(rs("LFORENAME").Value + " " + rs("LSURNAME").Value)
-                    lines.SubItems.Add(Format(rs("iLASTDATE").Value, "dd/MM/yyyy HH:mm"))
+                    lines.SubItems.Add(Strings.Format(rs("iLASTDATE").Value, "dd/MM/yyyy HH:mm"))
                     ' SYSID is kept as the eighth column; amend and remove read it back through
                     ' SubItems(7).
                     lines.SubItems.Add(rs("SYSID").Value)
@@ -72,7 +72,7 @@ Partial Public Class frmInvoices
     Private Sub ClearLine()
         txtPayment.Text = ""
         txtDesc.Text = ""
-        dtpPaymentDate.Value = Format(Now, "dd/MM/yyyy")
+        dtpPaymentDate.Value = Strings.Format(Now, "dd/MM/yyyy")
         txtAddBy.Text = ""
         txtAddDate.Text = ""
         txtModBy.Text = ""
@@ -343,7 +343,7 @@ Partial Public Class frmInvoices
         "s3ORDERTYPELEVEL1 ON s3ORDERTYPE.sLEVEL1 = s3ORDERTYPELEVEL1.SYSID RIGHT OUTER JOIN " & _
         "s3ORDERINFO ON s3ORDERTYPE.sORDID = s3ORDERINFO.sORDERID ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID LEFT OUTER JOIN " & _
         "s3ORDERS AS s3ORDERS_1 ON s3ORDERS.SYSID = s3ORDERS_1.LINKORDER " & _
-        "WHERE ISNULL(s3ORDERS.INVOICED,'False')='False' AND (s3ORDERINFO.sACTDATE < '" & Format(Now, "MM/dd/yyyy") & "') " & _
+        "WHERE ISNULL(s3ORDERS.INVOICED,'False')='False' AND (s3ORDERINFO.sACTDATE < '" & Strings.Format(Now, "MM/dd/yyyy") & "') " & _
         "ORDER BY MAINORD"
         Call ShowOrds("", "", "", "", SQL)
     End Sub

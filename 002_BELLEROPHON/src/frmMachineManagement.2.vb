@@ -24,7 +24,7 @@ Partial Public Class frmMachineManagement
     ''' </summary>
     Private Sub frmCapacityForecast_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
-            bMyMachManagement = False
+            mymum.bMyMachManagement = False
         Catch ex As Exception
 
         End Try

@@ -90,7 +90,7 @@ Partial Public Class frmMachineProcessList
         End If
         REC8.Close()
     End Sub
-    Function brightnessCheck(ByVal lblObject) As Boolean
+    Shared Function brightnessCheck(ByVal lblObject) As Boolean
         ' The text colour is forced to white first, so foreLightness is always 255. withValue then
         ' comes out as 255 minus the background lightness.
         lblObject.ForeColor = Color.White

@@ -170,12 +170,12 @@ Partial Public Class frmMachineProcessList
                     iDay = MyTempPointer.Fields("DAYOFWEEK").Value
                     i = MyTempPointer.Fields("SLOTNO").Value
                     If MyTempPointer.Fields("cCOLOR").Value Is DBNull.Value Then
-                        myCol = Drawing.Color.Black
+                        myCol = System.Drawing.Color.Black
                         myDescr = "Empty"
                     Else
                         ' cCOLOR holds an ARGB integer. A row with no matching colour shows as a
                         ' black "Empty" slot.
-                        myCol = Drawing.Color.FromArgb(MyTempPointer.Fields("cCOLOR").Value)
+                        myCol = System.Drawing.Color.FromArgb(MyTempPointer.Fields("cCOLOR").Value)
                         myDescr = MyTempPointer.Fields("cDESCRIPTION").Value
                     End If
                     myDay = ""

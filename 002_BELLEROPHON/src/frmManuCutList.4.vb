@@ -376,7 +376,7 @@ Partial Public Class frmManuCutList
                     day1field.tag = colourRS.Fields("COLOUR").Value.ToString
 
                     day1field.BackColor = iMon1
-                    brightnessCheck(day1field)
+                    frmMachineProcessList.brightnessCheck(day1field)
                     day1field = pMain.Controls.Find("tbMon" & iSlot.ToString & "Perc", True)(0)
                     day1field.Text = colourRS.Fields("PARTCAP").Value.ToString
                     ' ControlCollection.Find matches names case-insensitively, which is how
@@ -384,7 +384,7 @@ Partial Public Class frmManuCutList
                     day1field = pMain.Controls.Find("tbMonM" & iSlot.ToString, True)(0)
                     day1field.Text = dispText
                     day1field.BackColor = iMon1
-                    brightnessCheck(day1field)
+                    frmMachineProcessList.brightnessCheck(day1field)
                     day1field = pMain.Controls.Find("cbI" & iSlot.ToString, True)(0)
 
                     day1field.Enabled = True

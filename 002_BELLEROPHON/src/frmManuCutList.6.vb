@@ -49,7 +49,7 @@ Partial Public Class frmManuCutList
                     ' cCOL is read as an ARGB integer. A part with no colour row gives DBNull,
                     ' CInt then throws, and the outer Catch stops filling both lists.
                     lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
-                    brightnessCheck(lviLISTitemX.SubItems(1))
+                    frmMachineProcessList.brightnessCheck(lviLISTitemX.SubItems(1))
 
                     lviLISTitemX.SubItems.Add("")
                     lviLISTitemX.SubItems(2).Text = rsGET.Fields("MATTYPE").Value.ToString
@@ -147,7 +147,7 @@ Partial Public Class frmManuCutList
 
                     lviLISTitemX.SubItems(1).Text = rsGET.Fields("COLOUR").Value.ToString
                     lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
-                    brightnessCheck(lviLISTitemX.SubItems(1))
+                    frmMachineProcessList.brightnessCheck(lviLISTitemX.SubItems(1))
 
                     lviLISTitemX.SubItems.Add("")
 

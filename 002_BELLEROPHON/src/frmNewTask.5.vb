@@ -180,7 +180,7 @@ Partial Public Class frmNewTask
                 .MoveFirst()
 
                 ' FixNull guards the null Expr1 before its Length is read.
-                If teldeVikCode.FixNull(.Fields("Expr1").Value).Length > 0 Then
+                If s3GBCode.FixNull(.Fields("Expr1").Value).Length > 0 Then
                     TextEdit8.Text = .Fields("Expr1").Value
                 Else
                     TextEdit8.Text = ""
@@ -198,7 +198,7 @@ Partial Public Class frmNewTask
             If Not .EOF Then
                 .MoveFirst()
 
-                If teldeVikCode.FixNull(.Fields("Expr1").Value).Length > 0 Then
+                If s3GBCode.FixNull(.Fields("Expr1").Value).Length > 0 Then
                     TextEdit7.Text = .Fields("Expr1").Value
                 Else
                     TextEdit7.Text = ""

@@ -41,7 +41,7 @@ Partial Public Class frmPOCollation
         Next
 
         If bItemsExistCol = True Then
-            teldeVikCode.cMsgBoxOK("Ok", "You have an MRP order ticked for Collation. MRP orders cannot be collated and have to be done individually.", "Cannot Continue", False, False)
+            s3GBCode.cMsgBoxOK("Ok", "You have an MRP order ticked for Collation. MRP orders cannot be collated and have to be done individually.", "Cannot Continue", False, False)
 
         End If
 
@@ -51,7 +51,7 @@ Partial Public Class frmPOCollation
             If lviewFactOrders.CheckedItems.Count > 1 Then
 
                 'check one
-                If teldeVikCode.cMsgBox("Yes", "No", "Please Note that this may take several minutes depending on the number of Orders Ticked for Collation.", "Collate These Orders?", False, False) = 1 Then
+                If s3GBCode.cMsgBox("Yes", "No", "Please Note that this may take several minutes depending on the number of Orders Ticked for Collation.", "Collate These Orders?", False, False) = 1 Then
 
                     '*****************************************************
                     'Start the variables for collation. 
@@ -116,12 +116,12 @@ Partial Public Class frmPOCollation
 
                     Cursor.Current = Cursors.Default
 
-                    teldeVikCode.cMsgBoxOK("Ok", "The Ticked Orders were Collated.", "Complete", False, False)
+                    s3GBCode.cMsgBoxOK("Ok", "The Ticked Orders were Collated.", "Complete", False, False)
 
                 End If
 
             Else
-                teldeVikCode.cMsgBoxOK("Ok", "You must Tick more than one Order for you to be able to Collate.", "Collation Error", False, False)
+                s3GBCode.cMsgBoxOK("Ok", "You must Tick more than one Order for you to be able to Collate.", "Collation Error", False, False)
 
             End If
 
@@ -201,8 +201,8 @@ Partial Public Class frmPOCollation
                                 ' appended.
                                 If rsGetCollatedItems.Fields("PONO").Value = 0 Then
 
-                                    bOK = GetCollatedSuppCodes(rsGetCollatedItems.Fields("QTY").Value, teldeVikCode.FixNullInt(rsGetCollatedItems.Fields("STOCKID").Value), _
-                                                              teldeVikCode.FixNullInt(rsGetCollatedItems.Fields("RANGEID").Value), _
+                                    bOK = GetCollatedSuppCodes(rsGetCollatedItems.Fields("QTY").Value, s3GBCode.FixNullInt(rsGetCollatedItems.Fields("STOCKID").Value), _
+                                                              s3GBCode.FixNullInt(rsGetCollatedItems.Fields("RANGEID").Value), _
                                                               lviewFactOrders.Items(i).SubItems(1).Text, myCommOutLet, rsGetCollatedItems.Fields("ORDSYSID").Value, _
                                                               rsGetCollatedItems.Fields("HANDING").Value, 0)
 
@@ -262,8 +262,8 @@ Partial Public Class frmPOCollation
                                 ' Same PONO rule as the commercial branch.
                                 If rsGetCollatedItems.Fields("PONO").Value = 0 Then
 
-                                    bOK = GetCollatedSuppCodes(rsGetCollatedItems.Fields("QTY").Value, teldeVikCode.FixNullInt(rsGetCollatedItems.Fields("STOCKID").Value), _
-                                                               teldeVikCode.FixNullInt(rsGetCollatedItems.Fields("RANGEID").Value), _
+                                    bOK = GetCollatedSuppCodes(rsGetCollatedItems.Fields("QTY").Value, s3GBCode.FixNullInt(rsGetCollatedItems.Fields("STOCKID").Value), _
+                                                               s3GBCode.FixNullInt(rsGetCollatedItems.Fields("RANGEID").Value), _
                                                                lviewFactOrders.Items(i).SubItems(1).Text, myCommOutLet, rsGetCollatedItems.Fields("ORDSYSID").Value, _
                                                                rsGetCollatedItems.Fields("HANDING").Value, 0)
 

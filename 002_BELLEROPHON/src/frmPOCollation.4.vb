@@ -11,6 +11,7 @@ Partial Public Class frmPOCollation
 
     Public mymum As myPurchasingMenu        'Var for the menu system that gives it access
     Public myDad As frmBellerophon            'Var giving access to the parent form
+    Public MainForm As Form
 
     Private arrPOITEMS() As POITEMS         'Create an array To store PO items
     Dim arrALLOCATEDITEMS() As ALLOCATEDITEMS 'Create array to store items to be ordered

@@ -16,6 +16,7 @@ Partial Public Class frmPOCollation1
 #Region "Vars..."
     Public mymum As myPurchasingMenu
     Public myDad As frmBellerophon
+    Public MainForm As Form
 #End Region
 
 #Region "Controls..."

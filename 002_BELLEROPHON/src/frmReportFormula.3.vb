@@ -82,10 +82,10 @@ Partial Public Class frmReportFormula
                 txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.Number.ToString.Length)
                 myOperation.Number = Nothing
             End If
-            If Not myOperation.[Operator] = Nothing And bSuccess = False Then
+            If Not myOperation.m = Nothing And bSuccess = False Then
                 bSuccess = True
-                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.[Operator].ToString.Length)
-                myOperation.[Operator] = Nothing
+                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.m.ToString.Length)
+                myOperation.m = Nothing
             End If
             If myOperation.RBracket = True And bSuccess = False Then
                 bSuccess = True
@@ -118,7 +118,7 @@ Partial Public Class frmReportFormula
 
             ' The operation leaves the list only when no element in it is left set. Otherwise it
             ' stays, holding its remaining elements.
-            If myOperation.Condition = Nothing And myOperation.Field.ActName = Nothing And myOperation.myFormula.Statement.StatementName = Nothing And myOperation.myFormula.Formula.FormulaName = Nothing And myOperation.LBracket = Nothing And myOperation.Number = Nothing And myOperation.[Operator] = Nothing And myOperation.RBracket = Nothing And myOperation.Text = Nothing And myOperation.Total.iFieldID = 0 And myOperation.Total.iFormulaID = 0 And myOperation.opStaticValue.ID = 0 Then
+            If myOperation.Condition = Nothing And myOperation.Field.ActName = Nothing And myOperation.myFormula.Statement.StatementName = Nothing And myOperation.myFormula.Formula.FormulaName = Nothing And myOperation.LBracket = Nothing And myOperation.Number = Nothing And myOperation.m = Nothing And myOperation.RBracket = Nothing And myOperation.Text = Nothing And myOperation.Total.iFieldID = 0 And myOperation.Total.iFormulaID = 0 And myOperation.opStaticValue.ID = 0 Then
                 'If nothing left then rembove operation
                 myFormula.Operations.RemoveAt(myFormula.Operations.Count - 1)
             Else

@@ -88,7 +88,7 @@ Partial Public Class frmReportFormula
         If Not comboCalcStatic.SelectedIndex < 0 Then
             Dim FormulaToAddTo As frmReports2.Formula
             Dim FieldOperation As frmReports2.Operation
-            Dim StaticOperation As teldeVikCode.StaticValue
+            Dim StaticOperation As s3GBCode.StaticValue
             Dim NewOp As frmReports2.Operation
 
             If blnNewFormula Then
@@ -103,7 +103,7 @@ Partial Public Class frmReportFormula
             If FormulaToAddTo.Operations.Count = 0 Then
                 'New Formula
                 FieldOperation = New frmReports2.Operation
-                StaticOperation = New teldeVikCode.StaticValue
+                StaticOperation = New s3GBCode.StaticValue
                 ' The combo index is used as a row index, so comboCalcStatic items must follow
                 ' myStaticTable row order.
                 StaticOperation.ID = myMum.myStaticTable.Rows(comboCalcStatic.SelectedIndex).Item("SYSREPORTSTATIC")
@@ -120,7 +120,7 @@ Partial Public Class frmReportFormula
                 ' different order, but And still evaluates all of them.
                 If (Not FieldOperation.m Is Nothing Or Not FieldOperation.Condition Is Nothing) And FieldOperation.opStaticValue.ID = 0 And FieldOperation.Field.ActName Is Nothing And FieldOperation.myFormula.Formula.FormulaName Is Nothing And FieldOperation.myFormula.Statement.StatementName Is Nothing And FieldOperation.Number = Nothing And FieldOperation.Total.iFieldID = 0 And FieldOperation.Total.iFormulaID = 0 And FieldOperation.Text Is Nothing Then
                     'Put an operator into an existing # FILED TO BE ADDED
-                    StaticOperation = New teldeVikCode.StaticValue
+                    StaticOperation = New s3GBCode.StaticValue
                     StaticOperation.ID = myMum.myStaticTable.Rows(comboCalcStatic.SelectedIndex).Item("SYSREPORTSTATIC")
                     StaticOperation.Name = myMum.myStaticTable.Rows(comboCalcStatic.SelectedIndex).Item("sNAME")
                     FieldOperation.opStaticValue = StaticOperation
@@ -130,7 +130,7 @@ Partial Public Class frmReportFormula
                 ElseIf FieldOperation.LBracket Or FieldOperation.RBracket Then
                     'Put a Bracket
                     NewOp = New frmReports2.Operation
-                    StaticOperation = New teldeVikCode.StaticValue
+                    StaticOperation = New s3GBCode.StaticValue
                     StaticOperation.ID = myMum.myStaticTable.Rows(comboCalcStatic.SelectedIndex).Item("SYSREPORTSTATIC")
                     StaticOperation.Name = myMum.myStaticTable.Rows(comboCalcStatic.SelectedIndex).Item("sNAME")
                     NewOp.opStaticValue = StaticOperation

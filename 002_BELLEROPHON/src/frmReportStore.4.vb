@@ -317,7 +317,7 @@ Partial Public Class frmReportStore
     ''' </summary>
     Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
 
-        For Each aryCTL As Control In ParentCont.Controls
+        For Each aryCTL As System.Windows.Forms.Control In ParentCont.Controls
             If aryCTL.Controls.Count > 0 Then
                 ItterateControls(aryCTL)
             End If

@@ -12,7 +12,7 @@ Partial Public Class frmReports2
 
         Try
 
-            If teldeVikCode.cMsgBox("Yes", "No", "Remove Selected Running Total Along With Any Related Data?", "Remove Running Total", False, False) = 1 Then
+            If s3GBCode.cMsgBox("Yes", "No", "Remove Selected Running Total Along With Any Related Data?", "Remove Running Total", False, False) = 1 Then
 
                 ' A negative handle removes nothing, but the refresh calls below still run.
                 If gridviewTotals.FocusedRowHandle >= 0 Then
@@ -129,7 +129,7 @@ Partial Public Class frmReports2
             End If
         Catch ex As Exception
             ' Any exception shows one general message. Changes made before the failure are kept.
-            teldeVikCode.cMsgBoxOK("OK", "There was an error removing the running total.", "Error", False, False)
+            s3GBCode.cMsgBoxOK("OK", "There was an error removing the running total.", "Error", False, False)
         End Try
 
     End Sub
@@ -264,7 +264,7 @@ Partial Public Class frmReports2
 
     Private Sub bttnNewFormula_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bttnNewFormula.Click
         ' A new formula needs a name that is neither empty nor null.
-        If Not teldeVikCode.FixNull(txtNewFormula.Text) = "" Then
+        If Not s3GBCode.FixNull(txtNewFormula.Text) = "" Then
             pnlSaveCancel.Visible = True
             pnlEditNew.Visible = False
             myFormulaDetailTable.Rows.Clear()

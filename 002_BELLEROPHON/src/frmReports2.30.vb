@@ -273,7 +273,7 @@ Partial Public Class frmReports2
                     ' The report key is the first comma-separated part of myReport.Tag, so a Tag
                     ' of "12,abc" gives 12. A Tag that does not convert raises an error here,
                     ' before Rows.Add, so the table is left unchanged.
-                    myNewRow("SYSREPORTS") = CDbl(Split(myReport.Tag, ",")(0))
+                    myNewRow("SYSREPORTS") = CDbl(Strings.Split(myReport.Tag, ",")(0))
                     myStaticTable.Rows.Add(myNewRow)
                     gridStatic.DataSource = myStaticTable
                     ' The table row and the combo item are appended together, which keeps the

@@ -303,7 +303,7 @@ Partial Public Class frmReports2
         Private Function GetDATABASE() As String
             ' A missing registry value falls back to "S3MS". The same fallback is used for the
             ' print user and password below.
-            Dim sDATA As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ARGONAUT SYSTEMS", "NAME", Nothing)
+            Dim sDATA As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MIRAZO SYSTEMS", "NAME", Nothing)
             If sDATA Is Nothing Then
                 sDATA = "S3MS"
             End If
@@ -312,7 +312,7 @@ Partial Public Class frmReports2
 
         Private Function GetUserName() As String
             Dim sUserName As String
-            sUserName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ARGONAUT SYSTEMS", "PrintUser", Nothing)
+            sUserName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MIRAZO SYSTEMS", "PrintUser", Nothing)
             If sUserName Is Nothing Then
                 sUserName = "S3MS"
             End If
@@ -321,7 +321,7 @@ Partial Public Class frmReports2
 
         Private Function GetUserPass() As String
             Dim sUserPass As String
-            sUserPass = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ARGONAUT SYSTEMS", "PrintPass", Nothing)
+            sUserPass = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MIRAZO SYSTEMS", "PrintPass", Nothing)
             If sUserPass Is Nothing Then
                 sUserPass = "S3MS"
             End If

@@ -38,7 +38,7 @@ Partial Public Class frmSalesOrdsNew
         If rsCode.RecordCount > 0 Then
             rsCode.MoveFirst()
             Do Until rsCode.EOF
-                myWEW &= s3GBLib.s3GBCode.FixNull(rsCode.Fields("sOURCODE").Value) & ","
+                myWEW &= s3GBCode.FixNull(rsCode.Fields("sOURCODE").Value) & ","
                 rsCode.MoveNext()
             Loop
         End If

@@ -1,7 +1,7 @@
 Partial Public Class frmStockRecords
     Inherits System.Windows.Forms.Form
 
-    Dim myPage As New DevExpress.XtraTab.XtraTabPage
+    Public myPage As New DevExpress.XtraTab.XtraTabPage
     Dim SaveChanges As Boolean = False
     Dim myHighLightColor As Color = Color.Yellow
     Dim myImgList As New ImageList

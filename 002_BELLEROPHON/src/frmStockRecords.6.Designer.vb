@@ -38,7 +38,7 @@ Partial Class frmStockRecords
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Public WithEvents Color As System.Windows.Forms.ColumnHeader
+    Public WithEvents Colour As System.Windows.Forms.ColumnHeader
     Friend WithEvents SYSID1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvColours As System.Windows.Forms.ListView
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar

@@ -313,7 +313,7 @@ Partial Class frmStockRecordsBAK
         Me.lvColours.BackColor = System.Drawing.Color.MistyRose
         Me.lvColours.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lvColours.CheckBoxes = True
-        Me.lvColours.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Color, Me.SYSID1, Me.ColumnHeader20, Me.ColumnHeader38})
+        Me.lvColours.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Colour, Me.SYSID1, Me.ColumnHeader20, Me.ColumnHeader38})
         Me.lvColours.ContextMenu = Me.ContextMenu2
         Me.lvColours.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lvColours.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
@@ -330,8 +330,8 @@ Partial Class frmStockRecordsBAK
         '
         'Color
         '
-        Me.Color.Text = "Colour"
-        Me.Color.Width = 200
+        Me.Colour.Text = "Colour"
+        Me.Colour.Width = 200
         '
         'SYSID1
         '

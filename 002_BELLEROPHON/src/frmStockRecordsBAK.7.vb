@@ -127,7 +127,7 @@ Partial Class frmStockRecordsBAK
         Me.LBayv = New System.Windows.Forms.Label
         Me.lRackv = New System.Windows.Forms.Label
         Me.lvColours = New System.Windows.Forms.ListView
-        Me.Color = New System.Windows.Forms.ColumnHeader
+        Me.Colour = New System.Windows.Forms.ColumnHeader
         Me.SYSID1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader20 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader38 = New System.Windows.Forms.ColumnHeader

@@ -34,7 +34,7 @@ Partial Public Class frmWebOrdSetup
     End Sub
 
     Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
-        For Each C As Control In ParentCont.Controls
+        For Each C As System.Windows.Forms.Control In ParentCont.Controls
             'Also recurse this method to get controls childs
             If C.Controls.Count > 0 Then ItterateControls(C)
             Try

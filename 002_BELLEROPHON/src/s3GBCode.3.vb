@@ -320,7 +320,7 @@ Partial Module s3GBCode
 
         DeGenKey = retSTR
     End Function
-    Public Function DbPicker(ByVal sTitle As String, ByRef myCon As ADODB.Connection, ByVal myCols As System.Windows.Forms.ListView, ByVal mySQL As String, ByVal bchecked As Boolean) As System.Windows.Forms.ListView
+    Public Function DbPicker(ByVal sTitle As String, ByRef myCon As ADODB.Connection, ByVal myCols As System.Windows.Forms.ListView, ByVal mySQL As String, Optional ByVal bchecked As Boolean = False) As System.Windows.Forms.ListView
         Dim I As Integer
         Dim myDialog As New frmPicker
         With myDialog.lvPicker
@@ -509,7 +509,7 @@ Partial Module s3GBCode
         myDialog.ShowDialog()
         DBGridPicker = myDialog.GridViewPick
     End Function
-    Public Function DbPickerNoTick(ByVal sTitle As String, ByRef myCon As ADODB.Connection, ByVal myCols As System.Windows.Forms.ListView, ByVal mySQL As String, ByVal bchecked As Boolean) As System.Windows.Forms.ListView
+    Public Function DbPickerNoTick(ByVal sTitle As String, ByRef myCon As ADODB.Connection, ByVal myCols As System.Windows.Forms.ListView, ByVal mySQL As String, Optional ByVal bchecked As Boolean = False) As System.Windows.Forms.ListView
         Dim I As Integer
         Dim myDialog As New frmPicker
         With myDialog.lvPicker

@@ -294,7 +294,7 @@ Partial Module s3GBCode
         End If
         AllowNumberAnd1DecPoint = S
     End Function
-    Sub SendEmail(ByVal myEmailFrom As String, ByVal myEmailTo As String, ByVal mySubject As String, ByVal myMessage As String, ByVal myHTMLFormat As Boolean, Optional ByVal myAttachment As System.Net.Mail.Attachment = Nothing, Optional ByVal myBCC As String = "")
+    Sub SendEmail(ByVal myEmailFrom As String, ByVal myEmailTo As String, ByVal mySubject As String, ByVal myMessage As String, Optional ByVal myHTMLFormat As Boolean = False, Optional ByVal myAttachment As System.Net.Mail.Attachment = Nothing, Optional ByVal myBCC As String = "")
         Dim myMM As New System.Net.Mail.MailMessage
         Dim myMAC As New System.Net.Mail.MailAddressCollection
         Dim mySmtpClient As New System.Net.Mail.SmtpClient

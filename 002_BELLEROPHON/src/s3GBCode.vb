@@ -142,12 +142,12 @@ Partial Module s3GBCode
     ''' </summary>
     Private Function GetSERVERNAME() As String
         ' The server name comes from the DATABASE value under this key.
-        Dim MyTs As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\TELTEREL", "DATABASE", Nothing)
+        Dim MyTs As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MIRAZO SYSTEMS", "DATABASE", Nothing)
         Return (MyTs)
     End Function
     Private Function GetDATABASE() As String
         ' The database name comes from the NAME value under this key.
-        Dim MyTs As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\TELTEREL", "NAME", Nothing)
+        Dim MyTs As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MIRAZO SYSTEMS", "NAME", Nothing)
         Return (MyTs)
     End Function
 

@@ -16,6 +16,7 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
             Code = 0
             Code39 = 1
             CODE39Standard = 1
+            Code_39 = 1
             Code128 = 2
             Code128auto = 2
             CodeUPCA = 3
@@ -29,6 +30,7 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
             A = 1
             AutoA = 1
             CharSetB = 2
+            A_and_B = 3
         End Enum
 
         Public Enum HRTextPositions
@@ -36,12 +38,14 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
             BelowBarCode = 0
             BarcodeBelowCentered = 0
             Bottom = 0
+            Below_Barcode = 0
             None = 1
         End Enum
 
         Public Enum Resolutions
             Screen = 0
             SystemResolution = 0
+            Screen_Resolution = 0
             Printer = 1
             Custom = 2
             CustomDPI = 2
@@ -49,6 +53,7 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
             DPI200 = 3
             High200DPI = 3
             R200 = 3
+            DPI_200 = 3
         End Enum
 
         Public Enum RotationAngles
@@ -60,6 +65,8 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
             RotNoneAngle = 0
             RotateNoneClockwise = 0
             BeforePrinter = 0
+            BeforePrinter_0 = 0
+            No_Rotation = 0
         End Enum
 
         Private data As String = ""

@@ -202,6 +202,12 @@ Namespace DevExpress.Utils
             Return f
         End Function
 
+        Public Sub DrawString(cache As Drawing.GraphicsCache, s As String, bounds As Rectangle)
+            Using b As New SolidBrush(If(mFore.IsEmpty, SystemColors.ControlText, mFore)), f = GetStringFormat()
+                cache.Graphics.DrawString(s, Font, b, bounds, f)
+            End Using
+        End Sub
+
         ' A brush of the back colour.
         Public Function GetBackBrush(cache As Drawing.GraphicsCache) As Brush
             Return cache.Keep(New SolidBrush(If(mBack.IsEmpty, SystemColors.Window, mBack)))

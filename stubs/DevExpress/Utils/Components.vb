@@ -31,6 +31,9 @@ Namespace DevExpress.Utils
         Public Sub Clear()
             mImages.Clear()
         End Sub
+        Public Sub AddImage(image As Image)
+            mImages.Add(image)
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

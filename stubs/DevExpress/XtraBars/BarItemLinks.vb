@@ -142,6 +142,7 @@ Namespace DevExpress.XtraBars
                 Dim v = l.CreateView(inMenu)
                 If l.Item.Alignment = BarItemLinkAlignment.Right Then v.Alignment = ToolStripItemAlignment.Right
                 items.Add(v)
+                l.UpdateView()
             Next
         End Sub
 

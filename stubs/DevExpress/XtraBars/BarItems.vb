@@ -193,6 +193,7 @@ Namespace DevExpress.XtraBars
             Dim large = (RibbonStyle And RibbonItemStyles.Large) <> 0 AndAlso mLargeGlyph IsNot Nothing AndAlso TypeOf v.Owner Is RibbonBody
             v.Image = If(large, mLargeGlyph, mGlyph)
             v.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
+            v.ImageScaling = If(large, ToolStripItemImageScaling.SizeToFit, ToolStripItemImageScaling.None)
             v.Enabled = mEnabled
             v.Available = link.Visible AndAlso mVisibility <> BarItemVisibility.Never
             If mTip IsNot Nothing Then v.ToolTipText = mTip.Text
@@ -271,9 +272,14 @@ Namespace DevExpress.XtraBars
 
         Friend Overrides Function CreateView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
             If inMenu OrElse ButtonStyle <> BarButtonStyle.DropDown Then Return MyBase.CreateView(link, inMenu)
+            ' The arrow shows the drop-down control in place of the split button's own menu.
             Dim v As New ToolStripSplitButton
+            v.DropDownItems.Add(New ToolStripSeparator)
             AddHandler v.ButtonClick, Sub() OnClick(link)
-            AddHandler v.DropDownOpening, Sub() If DropDownControl IsNot Nothing Then ShowDropDown(link)
+            AddHandler v.DropDown.Opening, Sub(s, e)
+                                               e.Cancel = True
+                                               If DropDownControl IsNot Nothing Then ShowDropDown(link)
+                                           End Sub
             Return v
         End Function
 

@@ -1,6 +1,5 @@
 ' Stand-in for the DevExpress control library: DevExpress.XtraCharts (a chart control that holds its
 ' series, points, titles and axis settings and draws them simply: bars, lines, areas, points or a pie).
-
 Namespace DevExpress.XtraCharts
 
     Public Enum ViewType
@@ -458,14 +457,5 @@ Namespace DevExpress.XtraCharts
             Return kind.ToString().Contains("Bar")
         End Function
     End Class
-
-End Namespace
-
-Namespace DevExpress.XtraCharts.Printing
-
-    Public Enum PrintSizeMode
-        None
-        Zoom
-    End Enum
 
 End Namespace

@@ -9,20 +9,29 @@ Namespace DevExpress.XtraEditors
         Inherits ListBox
         Implements ISupportInitialize
 
+        Private ReadOnly mItems As ListBoxItemCollection
+
         Public Sub New()
+            mItems = New ListBoxItemCollection(Me)
             IntegralHeight = False
         End Sub
 
+        Public Shadows ReadOnly Property Items As ListBoxItemCollection
+            Get
+                Return mItems
+            End Get
+        End Property
+
         Public ReadOnly Property ItemCount As Integer
             Get
-                Return Items.Count
+                Return MyBase.Items.Count
             End Get
         End Property
 
         ' The value (ValueMember field) of the item at an index.
         Public Function GetItemValue(index As Integer) As Object
-            If index < 0 OrElse index >= Items.Count Then Return Nothing
-            Return FilterItemOnProperty(Items(index), ValueMember)
+            If index < 0 OrElse index >= MyBase.Items.Count Then Return Nothing
+            Return FilterItemOnProperty(MyBase.Items(index), ValueMember)
         End Function
 
         Public Property SortOrder As SortOrder

@@ -269,6 +269,11 @@ Namespace DevExpress.XtraEditors
             If c IsNot Nothing Then c.DroppedDown = True
         End Sub
 
+        Public Sub ClosePopup()
+            Dim c = TryCast(Inner, ComboBox)
+            If c IsNot Nothing Then c.DroppedDown = False
+        End Sub
+
         Protected Overrides Sub OnButtonClick(b As EditorButton)
             If b.Kind = ButtonPredefines.Combo OrElse b.Kind = ButtonPredefines.DropDown Then ShowPopup()
         End Sub

@@ -40,8 +40,9 @@ Namespace DevExpress.XtraPrinting
         Public Landscape As Boolean
         Public Title As String = "Document"
 
-        ' Draws one page; scale turns hundredths of an inch into the units of g.
-        Public Shared Sub Draw(g As Graphics, page As DocPage, scale As Single, Optional offset As PointF = Nothing)
+        ' Draws one page; scale turns hundredths of an inch into the units of g (pixels, or
+        ' hundredths of an inch on a printer page, where fonts keep their point size).
+        Public Shared Sub Draw(g As Graphics, page As DocPage, scale As Single, Optional offset As PointF = Nothing, Optional printer As Boolean = False)
             Using fmt As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter}
                 For Each s In page.Steps
                     Dim r As New RectangleF(offset.X + s.Bounds.X * scale, offset.Y + s.Bounds.Y * scale, s.Bounds.Width * scale, s.Bounds.Height * scale)
@@ -52,7 +53,9 @@ Namespace DevExpress.XtraPrinting
                     Else
                         Dim f = If(s.Font, SystemFonts.DefaultFont)
                         Using sized As New Font(f.FontFamily, f.SizeInPoints * scale * 100 / 72, f.Style, GraphicsUnit.Pixel), b As New SolidBrush(s.Color)
-                            If g.PageUnit = GraphicsUnit.Display Then g.DrawString(s.Text, f, b, r, fmt) Else g.DrawString(s.Text, sized, b, r, fmt)
+                            Dim use = If(printer, f, sized)
+                            r.Height = Math.Max(r.Height, use.GetHeight(g))
+                            g.DrawString(s.Text, use, b, r, fmt)
                         End Using
                     End If
                 Next
@@ -69,7 +72,7 @@ Namespace DevExpress.XtraPrinting
             Dim index = 0
             AddHandler doc.BeginPrint, Sub(s, e) index = 0
             AddHandler doc.PrintPage, Sub(s, e)
-                                          If index < Count Then Draw(e.Graphics, Me(index), 1)
+                                          If index < Count Then Draw(e.Graphics, Me(index), 1, Nothing, True)
                                           index += 1
                                           e.HasMorePages = index < Count
                                       End Sub

@@ -36,9 +36,8 @@ Namespace DevExpress.XtraPrinting
 
         Public Function MeasureString(text As String) As SizeF
             Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp)
-                g.PageUnit = GraphicsUnit.Inch
                 Dim s = g.MeasureString(If(text, ""), Font)
-                Return New SizeF(s.Width * 100, s.Height * 100)
+                Return New SizeF(s.Width * 100 / g.DpiX, s.Height * 100 / g.DpiY)
             End Using
         End Function
     End Class
@@ -184,111 +183,6 @@ Namespace DevExpress.XtraPrinting
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraPrinting.Control
-
-    ' Shows pages one under the other, at Zoom; by default those of its printing system.
-    Public Class PrintControl
-        Inherits ScrollableControl
-
-        Private mPages As DevExpress.XtraPrinting.DocPages, mZoom As Single = 1
-
-        Public Sub New()
-            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
-            AutoScroll = True
-            BackColor = SystemColors.AppWorkspace
-        End Sub
-
-        Public Property PrintingSystem As PrintingSystem
-        Public Property IsMetric As Boolean
-        Public Property ShowPageMargins As Boolean = True
-
-        Public Property Zoom As Single
-            Get
-                Return mZoom
-            End Get
-            Set(value As Single)
-                mZoom = Math.Max(0.1F, value) : Arrange()
-            End Set
-        End Property
-
-        Friend Property Pages As DevExpress.XtraPrinting.DocPages
-            Get
-                Return mPages
-            End Get
-            Set(value As DevExpress.XtraPrinting.DocPages)
-                mPages = value : Arrange()
-            End Set
-        End Property
-
-        Public Sub UpdatePageView()
-            If PrintingSystem IsNot Nothing Then Pages = PrintingSystem.Pages
-        End Sub
-
-        Private ReadOnly Property PageRect(i As Integer) As Rectangle
-            Get
-                Dim s = 0.96F * mZoom
-                Dim w = CInt(mPages.PageSize.Width * s), h = CInt(mPages.PageSize.Height * s)
-                Return New Rectangle(10, 10 + i * (h + 10), w, h)
-            End Get
-        End Property
-
-        Private Sub Arrange()
-            If mPages IsNot Nothing AndAlso mPages.Count > 0 Then
-                Dim last = PageRect(mPages.Count - 1)
-                AutoScrollMinSize = New Size(last.Right + 10, last.Bottom + 10)
-            End If
-            Invalidate()
-        End Sub
-
-        Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            MyBase.OnPaint(e)
-            If mPages Is Nothing Then Return
-            e.Graphics.TranslateTransform(AutoScrollPosition.X, AutoScrollPosition.Y)
-            For i = 0 To mPages.Count - 1
-                Dim r = PageRect(i)
-                e.Graphics.FillRectangle(Brushes.White, r) : e.Graphics.DrawRectangle(Pens.Black, r)
-                DevExpress.XtraPrinting.DocPages.Draw(e.Graphics, mPages(i), 0.96F * mZoom, r.Location)
-            Next
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraPrintingLinks
-
-    Public Class CompositeLink
-        Inherits DevExpress.XtraPrinting.Link
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            MyBase.New(container)
-        End Sub
-
-        Public ReadOnly Property Links As New DevExpress.XtraPrinting.LinkCollection
-        Public Property BreakSpace As Integer
-
-        ' The links one after the other, BreakSpace apart.
-        Friend Overrides Function Fill(pages As DevExpress.XtraPrinting.DocPages, area As RectangleF, y As Single) As Single
-            For Each l In Links
-                y = l.Fill(pages, area, y) + BreakSpace
-            Next
-            Return y
-        End Function
-    End Class
-
-    Public Class RichTextBoxLink
-        Inherits DevExpress.XtraPrinting.Link
-
-        Public Property RichTextBox As RichTextBox
-
-        Friend Overrides Function Fill(pages As DevExpress.XtraPrinting.DocPages, area As RectangleF, y As Single) As Single
-            If RichTextBox Is Nothing Then Return y
-            Return FillText(pages, area, y, RichTextBox.Text, RichTextBox.Font)
-        End Function
     End Class
 
 End Namespace

@@ -342,6 +342,13 @@ Namespace DevExpress.XtraScheduler
             End Get
         End Property
         Public Property Handled As Boolean
+        Friend DefaultDraw As Action
+
+        ' Draws the object as the control would, then counts it as handled.
+        Public Sub DrawDefault()
+            If DefaultDraw IsNot Nothing Then DefaultDraw()
+            Handled = True
+        End Sub
     End Class
 
     Public Class SchedulerControl
@@ -537,6 +544,12 @@ Namespace DevExpress.XtraScheduler
                 Dim apts As New List(Of Appointment)
                 If mStorage IsNot Nothing Then apts.AddRange(mStorage.Appointments.Items.OrderBy(Function(a) a.Start))
                 Dim opts = mViews.ByType(type).AppointmentDisplayOptions
+                ' A day view lists only what falls in its visible (or working) hours.
+                Dim dv = TryCast(mViews.ByType(type), DayView)
+                If dv IsNot Nothing Then
+                    Dim span = If(dv.ShowWorkTimeOnly, dv.WorkTime, dv.VisibleTime)
+                    apts.RemoveAll(Function(a) Not (a.AllDay OrElse a.End.Date > a.Start.Date OrElse (a.Start.TimeOfDay < span.End AndAlso a.End.TimeOfDay >= span.Start)))
+                End If
                 For i = 0 To days.Count - 1
                     Dim c = i Mod cols, rw = i \ cols
                     Dim cell As New Rectangle(area.Left + area.Width * c \ cols, top + cellH * rw, area.Width * (c + 1) \ cols - area.Width * c \ cols, cellH)
@@ -545,7 +558,10 @@ Namespace DevExpress.XtraScheduler
                     DrawHeader(g, New Rectangle(cell.Left, cell.Top, cell.Width, headH), caption, f, center)
                     Dim y = cell.Top + headH
                     For Each a In apts.Where(Function(x) x.OnDay(days(i)))
-                        If y + lineH > cell.Bottom Then Exit For
+                        If y + lineH > cell.Bottom Then
+                            g.DrawString("...", f, Brushes.Black, cell.Right - 16, cell.Bottom - f.Height)
+                            Exit For
+                        End If
                         Dim r As New Rectangle(cell.Left + 2, y + 1, cell.Width - 4, lineH - 2)
                         Dim text = ""
                         If Not a.AllDay AndAlso opts.StartTimeVisibility <> AppointmentTimeVisibility.Never Then text = a.Start.ToString("HH:mm")
@@ -565,6 +581,7 @@ Namespace DevExpress.XtraScheduler
             header.Appearance.HeaderCaption.Font = f
             Using cache As New DevExpress.Utils.Drawing.GraphicsCache(g)
                 Dim e As New CustomDrawObjectEventArgs(header, r, cache)
+                e.DefaultDraw = Sub() g.DrawString(header.Caption, f, Brushes.Black, r, fmt)
                 RaiseEvent CustomDrawDayHeader(Me, e)
                 If Not e.Handled Then g.DrawString(header.Caption, f, Brushes.Black, r, fmt)
             End Using

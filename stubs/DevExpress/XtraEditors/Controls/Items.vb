@@ -199,6 +199,69 @@ Namespace DevExpress.XtraEditors.Controls
         End Function
     End Class
 
+    ' The items of a ListBoxControl: the list box's own items (bound rows too), as a CollectionBase.
+    Public Class ListBoxItemCollection
+        Inherits CollectionBase
+
+        Private ReadOnly mOwner As ListBox
+
+        Friend Sub New(owner As ListBox)
+            mOwner = owner
+        End Sub
+
+        Private ReadOnly Property List As ListBox.ObjectCollection
+            Get
+                Return mOwner.Items
+            End Get
+        End Property
+
+        Public Shadows ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+        Default Public Property Item(index As Integer) As Object
+            Get
+                Return List(index)
+            End Get
+            Set(value As Object)
+                List(index) = value
+            End Set
+        End Property
+        Public Function Add(item As Object) As Integer
+            Return List.Add(item)
+        End Function
+        Public Sub AddRange(items As Object())
+            List.AddRange(items)
+        End Sub
+        Public Sub Insert(index As Integer, item As Object)
+            List.Insert(index, item)
+        End Sub
+        Public Sub Remove(item As Object)
+            List.Remove(item)
+        End Sub
+        Public Shadows Sub RemoveAt(index As Integer)
+            List.RemoveAt(index)
+        End Sub
+        Public Function IndexOf(item As Object) As Integer
+            Return List.IndexOf(item)
+        End Function
+        Public Function Contains(item As Object) As Boolean
+            Return List.Contains(item)
+        End Function
+        Public Shadows Sub Clear()
+            List.Clear()
+        End Sub
+        Public Shadows Function GetEnumerator() As IEnumerator
+            Return List.GetEnumerator()
+        End Function
+
+        ' Clear called through CollectionBase.
+        Protected Overrides Sub OnClear()
+            List.Clear()
+        End Sub
+    End Class
+
     Public Class RadioGroupItem
         Private mDescription As String = ""
         Friend Owner As RadioGroupItemCollection

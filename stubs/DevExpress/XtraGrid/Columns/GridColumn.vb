@@ -120,10 +120,16 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        Public ReadOnly Property AbsoluteIndex As Integer
+        ' The column's place in the view's Columns; setting it moves the column there.
+        Public Property AbsoluteIndex As Integer
             Get
                 Return If(mView Is Nothing, -1, mView.Columns.IndexOf(Me))
             End Get
+            Set(value As Integer)
+                If mView Is Nothing Then Return
+                Dim l = mView.Columns.List
+                l.Remove(Me) : l.Insert(Math.Max(0, Math.Min(value, l.Count)), Me)
+            End Set
         End Property
 
         Public ReadOnly Property ColumnHandle As Integer
@@ -181,13 +187,16 @@ Namespace DevExpress.XtraGrid.Columns
         End Function
 
         Friend Function Add(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.mView = mView, .Name = "col" & fieldName}
+            Dim c As New GridColumn With {.Name = "col" & fieldName, .FieldName = fieldName}
+            c.mView = mView
             List.Add(c) : mView.VisibleOrder.Add(c)
-            c.FieldName = fieldName
             Return c
         End Function
 
         Public Sub Clear()
+            For Each c In List
+                c.mView = Nothing : c.Col = Nothing
+            Next
             List.Clear() : mView.VisibleOrder.Clear() : mView.BuildColumns()
         End Sub
 

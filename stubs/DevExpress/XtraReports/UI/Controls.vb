@@ -52,7 +52,7 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Public Property Name As String = ""
-        Public Property Tag As Object
+        Public Property Tag As String = ""
         Public Property Text As String = ""
         Public Property Location As Point
         Public Property Size As Size = New Size(100, 25)

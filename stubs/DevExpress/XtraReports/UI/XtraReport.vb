@@ -265,7 +265,7 @@ Namespace DevExpress.XtraReports.UI
             Dim e = doc.CreateElement("Control")
             e.SetAttribute("Type", If(c.GetType().Assembly Is GetType(XRControl).Assembly, c.GetType().FullName, c.GetType().AssemblyQualifiedName))
             e.SetAttribute("Name", c.Name) : e.SetAttribute("Text", c.Text)
-            e.SetAttribute("Tag", Convert.ToString(c.Tag))
+            e.SetAttribute("Tag", c.Tag)
             e.SetAttribute("Bounds", String.Join(",", c.Location.X, c.Location.Y, c.Size.Width, c.Size.Height))
             e.SetAttribute("Font", New FontConverter().ConvertToInvariantString(c.Font))
             If TypeOf c Is Band Then e.SetAttribute("Height", DirectCast(c, Band).Height.ToString())
@@ -316,7 +316,7 @@ Namespace DevExpress.XtraReports.UI
 
         Private Shared Sub ReadControl(e As XmlElement, c As XRControl)
             c.Name = e.GetAttribute("Name") : c.Text = e.GetAttribute("Text")
-            If e.GetAttribute("Tag") <> "" Then c.Tag = e.GetAttribute("Tag")
+            c.Tag = e.GetAttribute("Tag")
             Dim n = e.GetAttribute("Bounds").Split(","c)
             If n.Length = 4 Then c.Location = New Point(CInt(n(0)), CInt(n(1))) : c.Size = New Size(CInt(n(2)), CInt(n(3)))
             If e.GetAttribute("Font") <> "" Then c.Font = DirectCast(New FontConverter().ConvertFromInvariantString(e.GetAttribute("Font")), Font)
@@ -343,20 +343,6 @@ Namespace DevExpress.XtraReports.UI
                 End Select
             Next
         End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraReports
-
-    ' Names the designer class of a report control.
-    <AttributeUsage(AttributeTargets.Class)>
-    Public Class XRDesignerAttribute
-        Inherits Attribute
-        Public Sub New(designerTypeName As String)
-            Me.DesignerTypeName = designerTypeName
-        End Sub
-        Public ReadOnly Property DesignerTypeName As String
     End Class
 
 End Namespace

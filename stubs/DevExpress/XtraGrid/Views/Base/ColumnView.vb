@@ -111,10 +111,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ' One column for each field of the rows.
         Public Sub PopulateColumns()
-            For Each c In Columns.List
-                c.mView = Nothing : c.Col = Nothing
-            Next
-            Columns.List.Clear() : VisibleOrder.Clear()
+            Columns.Clear()
             For Each p As PropertyDescriptor In Props()
                 If Not GetType(IList).IsAssignableFrom(p.PropertyType) Then Columns.Add(p.Name)
             Next
@@ -162,26 +159,37 @@ Namespace DevExpress.XtraGrid.Views.Base
             Next
         End Sub
 
-        Friend Sub ShowOrder()
-            For Each c In Columns.List
-                If c.Col IsNot Nothing Then c.Col.Visible = VisibleOrder.Contains(c)
-            Next
-            Dim i = 0
-            For Each c In VisibleOrder
-                If c.Col IsNot Nothing Then c.Col.DisplayIndex = i : i += 1
-            Next
-        End Sub
+        Private mAutoWidth As Boolean = True, mSetting As Boolean
 
-        Private mAutoWidth As Boolean = True
+        ' Shows the columns in VisibleOrder and their widths (mSetting tells the table's events
+        ' that the change is not the user's).
+        Friend Sub ShowOrder()
+            mSetting = True
+            Try
+                For Each c In Columns.List
+                    If c.Col IsNot Nothing Then c.Col.Visible = VisibleOrder.Contains(c)
+                Next
+                Dim i = 0
+                For Each c In VisibleOrder.ToArray
+                    If c.Col IsNot Nothing Then c.Col.DisplayIndex = i : i += 1
+                Next
+            Finally
+                mSetting = False
+            End Try
+        End Sub
 
         Friend Sub ShowWidth(c As GridColumn)
             If c.Col Is Nothing Then Return
-            mAutoWidth = OptionsView.ColumnAutoWidth
-            If mAutoWidth Then
-                c.Col.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill : c.Col.FillWeight = c.Width
-            Else
-                c.Col.AutoSizeMode = DataGridViewAutoSizeColumnMode.None : c.Col.Width = c.Width
-            End If
+            mAutoWidth = OptionsView.ColumnAutoWidth : mSetting = True
+            Try
+                If mAutoWidth Then
+                    c.Col.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill : c.Col.FillWeight = c.Width
+                Else
+                    c.Col.AutoSizeMode = DataGridViewAutoSizeColumnMode.None : c.Col.Width = c.Width
+                End If
+            Finally
+                mSetting = False
+            End Try
         End Sub
 
         ' Puts the options into the table; run before each paint and before selecting.
@@ -303,7 +311,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub AddNewRow()
             Try
                 UpdateCurrentRow()
-                mNew = TryCast(Bs.AddNew(), IEditableObject)
+                Dim item = Bs.AddNew()
+                mNew = TryCast(item, IEditableObject)
+                Bs.Position = Bs.IndexOf(item)
             Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is NotSupportedException OrElse TypeOf ex Is MissingMethodException
             End Try
         End Sub
@@ -365,7 +375,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If col Is Nothing Then Return
             Try
                 s.CurrentCell = s(col.Index, row)
-            Catch ex As InvalidOperationException
+            Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is ArgumentException
             End Try
         End Sub
 
@@ -394,7 +404,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If Surface Is Nothing OrElse Surface.RowCount = 0 Then Return
                 Try
                     Surface.FirstDisplayedScrollingRowIndex = Math.Max(0, Math.Min(value, Surface.RowCount - 1))
-                Catch ex As InvalidOperationException
+                Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex Is ArgumentException
                 End Try
             End Set
         End Property
@@ -685,7 +695,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Sub WidthChanged(e As DataGridViewColumnEventArgs)
             Dim c = TryCast(e.Column.Tag, GridColumn)
-            If c Is Nothing OrElse Control.MouseButtons <> MouseButtons.Left Then Return
+            If c Is Nothing OrElse mSetting OrElse Control.MouseButtons <> MouseButtons.Left Then Return
             If Not mAutoWidth Then c.Width = e.Column.Width
             RaiseEvent ColumnWidthChanged(Me, New ColumnEventArgs(c))
         End Sub
@@ -707,7 +717,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ' Takes the order the user dragged the columns into.
         Friend Sub ColumnMoved()
-            If Control.MouseButtons <> MouseButtons.Left Then Return
+            If mSetting OrElse Control.MouseButtons <> MouseButtons.Left Then Return
             VisibleOrder.Clear()
             VisibleOrder.AddRange(From col In Surface.Columns.Cast(Of DataGridViewColumn)() Where col.Visible AndAlso col.Tag IsNot Nothing Order By col.DisplayIndex Select DirectCast(col.Tag, GridColumn))
         End Sub

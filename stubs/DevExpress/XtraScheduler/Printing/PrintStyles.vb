@@ -1,5 +1,5 @@
 ' Stand-in for the DevExpress control library: DevExpress.XtraScheduler.Printing (the print styles a
-' scheduler control prints or previews with; page margins and colour are applied).
+' scheduler control prints or previews with; page margins and fonts are applied).
 Namespace DevExpress.XtraScheduler.Printing
 
     Public Enum SchedulerPrintStyleKind
@@ -88,32 +88,6 @@ Namespace DevExpress.XtraScheduler.Printing
 
     Public Class SchedulerPrintStyleCollection
         Inherits List(Of SchedulerPrintStyle)
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraScheduler.Drawing
-
-    Public Class AppointmentImageInfo
-        Public Property Image As Image
-    End Class
-
-    Public Class AppointmentImageInfoCollection
-        Inherits List(Of AppointmentImageInfo)
-    End Class
-
-    Public Class HeaderAppearance
-        Public ReadOnly Property HeaderCaption As New DevExpress.Utils.AppearanceObject
-    End Class
-
-    Public Class SchedulerHeader
-        Public Property Caption As String = ""
-        Public Property Bounds As Rectangle
-        Public ReadOnly Property Appearance As New HeaderAppearance
-    End Class
-
-    Public Class DayHeader
-        Inherits SchedulerHeader
     End Class
 
 End Namespace
