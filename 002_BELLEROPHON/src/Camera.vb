@@ -28,6 +28,21 @@ Partial Public Class Camera
 
     End Sub
 
+    ''' <summary>
+    ''' Starting values until the caller sets its own: at the origin looking along Z with Y up, a
+    ''' quarter-pi field of view at the device window's aspect ratio, clipping from 1 to 5000.
+    ''' </summary>
+    Private Sub Initialize()
+        _direction = New Vector3(0.0F, 0.0F, 1.0F)
+        _upDirection = New Vector3(0.0F, 1.0F, 0.0F)
+        _fieldOfView = CSng(System.Math.PI / 4)
+        _aspectRatio = CSng(_device.Viewport.Width / _device.Viewport.Height)
+        _nearPlane = 1.0F
+        _farPlane = 5000.0F
+        UpdateView()
+        UpdateProjection()
+    End Sub
+
     Public ReadOnly Property Device() As Device
         Get
             Return _device

@@ -185,7 +185,7 @@ Partial Public Class frmDesignLabel
                 Dim myBarCodeVal As String = Me.chLBBarCodes.CheckedItems(iCount).ToString
                 Dim newPic1 As New System.Windows.Forms.PictureBox
                 AddHandler newPic1.MouseMove, AddressOf myBarCodeBox_MouseMove
-                AddHandler newPic1.DoubleClick, AddressOf Me.Picturebox_doubleclick
+                AddHandler newPic1.DoubleClick, AddressOf Me.myBarCodeBox_DoubleClick
                 AddHandler newPic1.MouseDown, AddressOf myBarCodeBox_MouseDown
                 Dim oBarCode As New IDAutomation.Windows.Forms.LinearBarCode.Barcode
                 ' Apostrophes are doubled so the name stays inside the SQL string literal.

@@ -257,7 +257,7 @@ Partial Public Class frmDesignLabel
                     AddHandler tempTextBox.MouseMove, AddressOf myTextBox_MouseMove2
                     AddHandler tempTextBox.KeyDown, AddressOf myTextBox_KeyDown
                     AddHandler tempTextBox.KeyUp, AddressOf myTextBox_KeyUp
-                    AddHandler tempTextBox.DoubleClick, AddressOf Me.DoubleClickTextBox
+                    AddHandler tempTextBox.DoubleClick, AddressOf Me.myTextBox_DoubleClick
                     AddHandler tempTextBox.MouseDown, AddressOf myTextBox_getInfo
                     Dim newMenu As New ContextMenu
                     tempTextBox.ContextMenu = newMenu
@@ -295,7 +295,7 @@ Partial Public Class frmDesignLabel
                 tempPictureBox.Location = New Point(s3GBCode.FixNullInt(nreader.Item("iXPos")), s3GBCode.FixNullInt(nreader.Item("iYPos")))
                 pnlLabel.Controls.Add(tempPictureBox)
                 AddHandler tempPictureBox.MouseMove, AddressOf myBarCodeBox_MouseMove
-                AddHandler tempPictureBox.DoubleClick, AddressOf DoubleClickPicture
+                AddHandler tempPictureBox.DoubleClick, AddressOf myBarCodeBox_DoubleClick
                 AddHandler tempPictureBox.MouseDown, AddressOf myBarCodeBox_MouseDown
                 AddHandler tempPictureBox.MouseUp, AddressOf myBarCodeBox_MouseUp
                 Dim newMenu As New ContextMenu

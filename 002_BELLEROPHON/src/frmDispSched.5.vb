@@ -181,7 +181,7 @@ Public Partial Class frmDispSched
                 ' state are not filtered here, and the code below tests the date range and
                 ' frequency.
                 sSQLs += "WHERE s3DISPROUTESCHED.sDAYOFWEEK=" & f.ToString
-                tmp5.Open(sSQLs, myDad.myConnection, adOpenKeyset, adLockUnspecified)
+                tmp5.Open(sSQLs, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 If tmp5.RecordCount > 0 Then
                     tmp5.MoveFirst()
 

@@ -163,6 +163,34 @@ Partial Public Class frmHRCalendar
         myMum.tabStaff.SelectedTabPage = MyTab
     End Sub
 
+    ''' <summary>
+    ''' Opens the focused staff member's details in a tab named by the staff ID (the name a new
+    ''' record's tab gets on saving), or selects that tab when it is already open.
+    ''' </summary>
+    Private Sub bttnStaffView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnStaffView.Click, gridStaff.DoubleClick
+        If gridViewStaff.FocusedRowHandle < 0 Then Exit Sub
+        Dim myRow As DataRow = gridViewStaff.GetDataRow(gridViewStaff.FocusedRowHandle)
+        For Each tpg As DevExpress.XtraTab.XtraTabPage In myMum.tabStaff.TabPages
+            If tpg.Name = myRow("StaffID").ToString Then
+                myMum.tabStaff.SelectedTabPage = tpg
+                Exit Sub
+            End If
+        Next
+        Dim frmDetail As New frmHRStaffDetail
+        frmDetail.TopLevel = False
+        frmDetail.Dock = DockStyle.Fill
+        frmDetail.myDad = myDad
+        frmDetail.myMum = Me
+        frmDetail.myStaffID = myRow("StaffID").ToString
+        frmDetail.Visible = True
+        Dim MyTab As New DevExpress.XtraTab.XtraTabPage
+        MyTab.Name = frmDetail.myStaffID
+        MyTab.Text = myRow("Name").ToString
+        MyTab.Controls.Add(frmDetail)
+        myMum.tabStaff.TabPages.Add(MyTab)
+        myMum.tabStaff.SelectedTabPage = MyTab
+    End Sub
+
 
     Private Sub bttnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnFilter.Click
         'Filter off id..staffid...division...department

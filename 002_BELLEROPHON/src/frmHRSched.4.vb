@@ -226,6 +226,22 @@ Partial Public Class frmHRSched
         PopSpecialDates()
     End Sub
 
+    ''' <summary>
+    ''' Each page's data is reloaded whenever the page is shown. The designer selects the first
+    ''' pages before the form has its connection, so nothing loads until myDad is set.
+    ''' </summary>
+    Private Sub tabSched_SelectedPageChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabSchedMain.SelectedPageChanged, tabSchedTraining.SelectedPageChanged
+        If myDad Is Nothing Or e.Page Is Nothing Then Exit Sub
+        Select Case e.Page.Name
+            Case "tabpageCourses"
+                LoadCourseSched()
+            Case "tabpagePlans"
+                LoadPlanSched()
+            Case "tabpageDates"
+                PopSpecialDates()
+        End Select
+    End Sub
+
     ' Procedure used to provide help for this screen
     Private Sub DoHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim stext As String

@@ -134,6 +134,11 @@ Partial Public Class frmManuCutList
 
     End Sub
 
+    Private Sub GroupCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupCombo.SelectedIndexChanged
+        ' As for the saw drop-downs: the hidden id list follows the combo's row.
+        HiddenGroupIDlist.SelectedIndex = GroupCombo.SelectedIndex
+    End Sub
+
     Private Sub GroupCombo_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupCombo.EditValueChanged
 
 

@@ -60,7 +60,7 @@ Partial Public Class frmNewTask
             mySQL = "SELECT COUNT(" & field & ") as numFound FROM " & tbl & " WHERE " & clause
         End If
 
-        myCmd.Connection = myOleConnection
+        myCmd.Connection = myDad.myOleConnection
         myCmd.CommandType = CommandType.Text
         myCmd.CommandText = mySQL
 
@@ -85,7 +85,7 @@ Partial Public Class frmNewTask
         myRS = New Recordset
         numWaiting = 0
 
-        myRS.ActiveConnection = myConnection
+        myRS.ActiveConnection = myDad.myConnection
 
         mySQL = "Select sysTaskAdmin, sTaskName, sTaskType, iTimeConstraint, sDesc, iProductLink, iRoleID, iChildFailure, iParentFailure, iParentSuccess, iChildSuccess, sCategory, remindHours, succinhassignee, failinhassignee, URL, taskDisabled, bEmail, taskAction, documentName FROM AGTASKADMIN WHERE sysTaskAdmin = '" & Replace(refNum, "'", "''") & "'"
 
@@ -164,13 +164,13 @@ Partial Public Class frmNewTask
         showTextBoxes()
 
         myRS7 = New Recordset
-        myRS7.ActiveConnection = myConnection
+        myRS7.ActiveConnection = myDad.myConnection
 
         myRS7.Open("SELECT SYSTASKADMIN, STASKNAME, sTaskType FROM AGTASKADMIN WHERE SYSTASKADMIN <> '" & _
         myRS.Fields("systaskadmin").Value.ToString & "' ORDER BY STASKNAME")
 
         myRS1 = New Recordset
-        myRS1.ActiveConnection = myConnection
+        myRS1.ActiveConnection = myDad.myConnection
 
         ' Only job roles defined for this task's type are listed.
         myRS1.Open("Select * from agJobRoles where sTaskType = '" & Replace(CStr(myRS.Fields("sTaskType").Value), "'", "''") & "' Order by sJobRole")
@@ -232,7 +232,7 @@ Partial Public Class frmNewTask
         Dim myCmd As New OleDbCommand
         Dim mySQL As String
 
-        myCmd.Connection = myOleConnection
+        myCmd.Connection = myDad.myOleConnection
         Dim myRS As Recordset
         Dim myComp As String
         myComp = value
@@ -246,7 +246,7 @@ Partial Public Class frmNewTask
         Else
             mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
         End If
-        myRS.ActiveConnection = myConnection
+        myRS.ActiveConnection = myDad.myConnection
         myRS.Open(mySQL)
         If Not myRS.EOF Then
             myRS.MoveFirst()
@@ -272,7 +272,7 @@ Partial Public Class frmNewTask
         If assignTaskID <> "" Then
             mySQL = mySQL & " and systaskadmin <> ?"
         End If
-        myCmd.Connection = myOleConnection
+        myCmd.Connection = myDad.myOleConnection
         myCmd.CommandText = mySQL
         ' OLE DB matches "?" placeholders by position, not by name, so these parameters must be
         ' added in the same order as the placeholders in mySQL.
@@ -300,7 +300,7 @@ Partial Public Class frmNewTask
             mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(value, "'", "''") & "'"
         End If
 
-        myRS.ActiveConnection = myConnection
+        myRS.ActiveConnection = myDad.myConnection
         myRS.Open(mySQL)
         ' Zero is returned when no row matches.
         If myRS.EOF Then

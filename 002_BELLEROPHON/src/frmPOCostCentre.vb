@@ -97,7 +97,7 @@ Public Class frmPOCostCentre
         If myData.RecordCount > 0 Then
             myData.MoveFirst()
             Do While Not myData.EOF
-                Dim myListItem As New ListViewItem(myData.Fields("CODE").Value)
+                Dim myListItem As New ListViewItem(myData.Fields("CODE").Value.ToString)
                 myListItem.SubItems.Add(myData.Fields("DESCRIPTION").Value)
                 myListItem.SubItems.Add(myData.Fields("SYSID").Value)
                 myLView.Items.AddRange(New ListViewItem() {myListItem})
@@ -126,7 +126,7 @@ Public Class frmPOCostCentre
         If myData.RecordCount > 0 Then
             myData.MoveFirst()
             Do While Not myData.EOF
-                Dim myListItem As New ListViewItem(myData.Fields("sACCNO").Value)
+                Dim myListItem As New ListViewItem(myData.Fields("sACCNO").Value.ToString)
                 myListItem.SubItems.Add(myData.Fields("sACCDESC").Value)
                 myListItem.SubItems.Add(myData.Fields("SYSID").Value)
                 myLView.Items.AddRange(New ListViewItem() {myListItem})
@@ -153,7 +153,7 @@ Public Class frmPOCostCentre
         If myData.RecordCount > 0 Then
             myData.MoveFirst()
             Do While Not myData.EOF
-                Dim myListItem As New ListViewItem(myData.Fields("CODE").Value)
+                Dim myListItem As New ListViewItem(myData.Fields("CODE").Value.ToString)
                 myListItem.SubItems.Add(myData.Fields("DESCRIPTION").Value)
                 myListItem.SubItems.Add(myData.Fields("SYSID").Value)
                 myLView.Items.AddRange(New ListViewItem() {myListItem})
@@ -176,7 +176,7 @@ Public Class frmPOCostCentre
         If myData.RecordCount > 0 Then
             myData.MoveFirst()
             Do While Not myData.EOF
-                Dim myListItem As New ListViewItem(myData.Fields("sACCNO").Value)
+                Dim myListItem As New ListViewItem(myData.Fields("sACCNO").Value.ToString)
                 myListItem.SubItems.Add(myData.Fields("sACCDESC").Value)
                 myListItem.SubItems.Add(myData.Fields("SYSID").Value)
                 myLView.Items.AddRange(New ListViewItem() {myListItem})

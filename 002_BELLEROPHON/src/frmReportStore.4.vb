@@ -73,7 +73,7 @@ Partial Public Class frmReportStore
                 Do Until myRecSet.EOF
 
                     'get priority id
-                    myPriorityName = DBNull.Value
+                    myPriorityName = System.DBNull.Value
                     Try
                         tmpSQL = "SELECT SYSHELPDESKPRIORITY FROM agHELPDESKPRIORITY WHERE sPRIORITY='" & _
                             Replace(Trim(myRecSet.Fields("hPRIORITY").Value.ToString), "'", "''") & "'"
@@ -89,7 +89,7 @@ Partial Public Class frmReportStore
 
 
                     'get department id
-                    myDeptName = DBNull.Value
+                    myDeptName = System.DBNull.Value
                     Try
                         ' Every transferred job is given the I.T. department, whatever its
                         ' original system.
@@ -102,7 +102,7 @@ Partial Public Class frmReportStore
                     End Try
 
                     'get status id
-                    myStatusName = DBNull.Value
+                    myStatusName = System.DBNull.Value
                     Try
                         tmpSQL = "SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS='" & _
                         Replace(Trim(myRecSet.Fields("hSTATUS").Value.ToString), "'", "''") & "'"

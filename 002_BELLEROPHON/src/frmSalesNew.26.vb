@@ -406,12 +406,12 @@ Partial Public Class frmSalesNew
             End If
         End If
         Try
-            If IsVelvorix() Then
+            If IsHepplewhite() Then
 
                 latest = Now()
             End If
         Catch ex As Exception
-            ' If IsVelvorix throws, latest returns to the capacity-checked date, which drops any
+            ' If IsHepplewhite throws, latest returns to the capacity-checked date, which drops any
             ' earlier reset to Now.
             latest = iNewLate
         End Try

@@ -109,6 +109,41 @@ Partial Public Class frmStockRecordsBAK
             Exit Sub
         End If
     End Sub
+    ''' <summary>
+    ''' In edit mode a click on a field label lays EditBox over it. The Tag names the label for
+    ''' ChooseDataToSave, which Enter calls when the text differs from the label's.
+    ''' </summary>
+    Private Sub lEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+        lCommCost.Click, lLeadT.Click, lLocLev.Click, lLocN.Click, lLocTot.Click, lLongDesc.Click, lLpInR.Click, lMinOrdQty.Click, lPackSize.Click, lProductCode.Click, lReqQty.Click, _
+        lRetCost.Click, lShortDesc.Click, lSuppCode.Click, lSuppDesc.Click, lWeight.Click, lXd.Click, lcAllo.Click, lcCurr.Click, lcMax.Click, lcMin.Click, lcOnOrd.Click, _
+        lgx1.Click, lgx2.Click, lgx3.Click, lgx4.Click, lgy1.Click, lgy2.Click, lgy3.Click, lgy4.Click, lgz1.Click, lgz2.Click, lgz3.Click, _
+        lgz4.Click, lrAlloc.Click, lrCur.Click, lrLocLev.Click, lrMax.Click, lrMin.Click, lrOnOrd.Click, lyd.Click, lzd.Click
+        If SaveChanges = True Then
+            lUpdateLabel = sender
+            myOldEditVal = lUpdateLabel.Text
+            EditBox.Tag = lUpdateLabel.Name
+            EditBox.Text = myOldEditVal
+            EditBox.Bounds = New Rectangle(EditBox.Parent.PointToClient(lUpdateLabel.Parent.PointToScreen(lUpdateLabel.Location)), lUpdateLabel.Size)
+            EditBox.Visible = True
+            EditBox.BringToFront()
+            EditBox.Focus()
+            EditBox.SelectAll()
+        End If
+    End Sub
+    Private Sub EditBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditBox.TextChanged
+        bEditValChanged = EditBox.Text <> myOldEditVal
+    End Sub
+    Private Sub EditBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles EditBox.KeyPress
+        ' Enter ends the edit; the box is multiline only to take the label's height.
+        If e.KeyChar = ChrW(13) Then
+            e.Handled = True
+            If bEditValChanged Then ChooseDataToSave() Else EditBox.Visible = False
+        End If
+    End Sub
+    Private Sub EditBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditBox.LostFocus
+        ' Leaving the box drops the edit, as Escape, a resize or another record does.
+        EditBox.Visible = False
+    End Sub
 
     ''' <summary>
     ''' Recomputes the selected colour's current level as the sum of its location counts and stores

@@ -290,7 +290,7 @@ Partial Public Class frmStockRecordsBAK
         lrOnOrd.Text = ""
     End Sub
     Private Sub btGetLocations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGetLocations.Click
-        If Not SaveChanges() Then Exit Sub
+        If Not SaveChanges Then Exit Sub
         If lLocN.Text = "" Then Exit Sub
         If CDbl(lLocN.Text) = 0 Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
@@ -324,7 +324,7 @@ Partial Public Class frmStockRecordsBAK
         lvLoc.Dispose()
     End Sub
     Private Sub btrGetLocations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btrGetLocations.Click
-        If Not SaveChanges() Then Exit Sub
+        If Not SaveChanges Then Exit Sub
         If lrLocN.Text = "" Then Exit Sub
         If CDbl(lrLocN.Text) = 0 Then Exit Sub
         Cursor.Current = Cursors.WaitCursor

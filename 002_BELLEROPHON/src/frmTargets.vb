@@ -453,7 +453,7 @@ Public Class frmTargets
 
         sSQL = "     "
         myCommand = New OleDbCommand
-        myCommand.Connection = myDad.myConnection
+        myCommand.Connection = myDad.myOleConnection
 
         Try
             myCommand.ExecuteScalar()

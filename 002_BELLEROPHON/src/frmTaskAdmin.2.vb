@@ -205,6 +205,34 @@ Partial Public Class frmTaskAdmin
         Loop
         lsbAssignChildTasks.SelectedIndex = -1
     End Sub
+    ''' <summary>
+    ''' Returns an open reader of the child task IDs (sysChildTask) of a task; the caller closes it.
+    ''' </summary>
+    Private Function taskChildren(ByVal taskID As Integer, ByVal myRole As String) As OleDb.OleDbDataReader
+        Dim cmd As New OleDb.OleDbCommand
+        cmd.Connection = myDad.myOleConnection
+        cmd.CommandText = "SELECT sysChildTask FROM AGTASKCHILD WHERE sysTaskAdmin = ?"
+        cmd.Parameters.AddWithValue("sysTaskAdmin", taskID)
+        Return cmd.ExecuteReader
+    End Function
+    ''' <summary>
+    ''' Returns idField of the row whose column equals value (or contains it when value is empty),
+    ''' or "" when there is none.
+    ''' </summary>
+    Function lookupID(ByVal table As String, ByVal column As String, ByVal value As String, ByVal idField As String, ByVal myRole As String) As String
+        Dim myTempCommand As New OleDbCommand
+        myTempCommand.Connection = myDad.myOleConnection
+        If value.Length = 0 Then
+            myTempCommand.CommandText = "Select " & idField & " from " & table & " where " & column & " like ?"
+            myTempCommand.Parameters.AddWithValue("?", "%" & value & "%")
+        Else
+            myTempCommand.CommandText = "Select " & idField & " from " & table & " where " & column & " = ?"
+            myTempCommand.Parameters.AddWithValue("?", value)
+        End If
+        Dim result As Object = myTempCommand.ExecuteScalar()
+        If result IsNot Nothing Then Return result
+        Return ""
+    End Function
     Private Sub btnStaffAssignTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStaffAssignTask.Click
 
     End Sub

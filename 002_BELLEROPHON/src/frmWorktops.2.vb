@@ -14,7 +14,7 @@ Partial Public Class frmWorktops
             ' Errors are ignored because the previous box may no longer be in its parent or may
             ' have no "LL" control.
             Try
-                myGlobalBox.Parent.Controls.Find("LL", True).Item(0).BackColor = Color.White
+                myGlobalBox.Parent.Controls.Find("LL", True)(0).BackColor = Color.White
             Catch ex As Exception
             End Try
 

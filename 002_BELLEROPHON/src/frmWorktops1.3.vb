@@ -201,7 +201,7 @@ Partial Public Class frmWorktops1
                     Else
                         ' The later parsing depends on this layout: the length, then " :", then
                         ' "SO" and the order, then "|".
-                        offbest.Items.Add(Format(ExtractOff, "0.00") & " :" & lItemOff.SubItems(8).Text & " SO" & lItemOff.SubItems(2).Text & "     " & "| " & lItemOff.Name.ToString)
+                        offbest.Items.Add(Strings.Format(ExtractOff, "0.00") & " :" & lItemOff.SubItems(8).Text & " SO" & lItemOff.SubItems(2).Text & "     " & "| " & lItemOff.Name.ToString)
                         ' A removed piece cannot be placed again in a later pass. Rows left in
                         ' lvDataOff are the pieces that fit no card.
                         lItemOff.Remove()
@@ -264,7 +264,7 @@ Partial Public Class frmWorktops1
                             ' added to stock under a new number from GetNewSeed.
                             OUT = Totaloff - Waste
                             FLCtrl.Items.Add(" ")
-                            FLCtrl.Items.Add("Off Cut: " & Format(OUT, "0.00").ToString())
+                            FLCtrl.Items.Add("Off Cut: " & Strings.Format(OUT, "0.00").ToString())
                             If OUT < tbKeep.Text Then
                                 FLCtrl.Items.Add("Discard")
                                 DiscardOff = OUT

@@ -32,6 +32,14 @@ Public Class s3WinTop
     End Sub
 
 
+    Private Sub form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDown
+        ' Dragging starts only when bCanMove is True, from the point pressed, which MouseMove keeps
+        ' under the cursor.
+        If bCanMove And e.Button = MouseButtons.Left Then
+            myFormDragging = True
+            myPointClicked = New Point(e.X, e.Y)
+        End If
+    End Sub
     Private Sub form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseUp
         ' Dragging only stops when bCanMove is True.
         If bCanMove Then myFormDragging = False

@@ -148,6 +148,7 @@ Namespace ADODB
     End Class
 
     Public Class Field
+        Implements IConvertible
         Private ReadOnly rs As Recordset
         Private ReadOnly index As Integer
 
@@ -170,6 +171,93 @@ Namespace ADODB
 
         Public Overrides Function ToString() As String
             Return Convert.ToString(Value)
+        End Function
+
+        ' rs!COL stands for the field's Value, as ADO's default property gives it: CShort, CInt and
+        ' CStr of a Field, a Field added to a number, and the run-time conversions (CLng of an Object
+        ' holding a Field) all take its Value.
+        Public Shared Narrowing Operator CType(f As Field) As Short
+            Return CShort(f.Value)
+        End Operator
+
+        Public Shared Narrowing Operator CType(f As Field) As Integer
+            Return CInt(f.Value)
+        End Operator
+
+        Public Shared Narrowing Operator CType(f As Field) As String
+            Return CStr(f.Value)
+        End Operator
+
+        Public Shared Operator +(a As Object, f As Field) As Object
+            Return a + f.Value
+        End Operator
+
+        Private Function GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
+            Return Convert.GetTypeCode(Value)
+        End Function
+
+        Private Function ToBoolean(p As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
+            Return Convert.ToBoolean(Value, p)
+        End Function
+
+        Private Function ToChar(p As IFormatProvider) As Char Implements IConvertible.ToChar
+            Return Convert.ToChar(Value, p)
+        End Function
+
+        Private Function ToSByte(p As IFormatProvider) As SByte Implements IConvertible.ToSByte
+            Return Convert.ToSByte(Value, p)
+        End Function
+
+        Private Function ToByte(p As IFormatProvider) As Byte Implements IConvertible.ToByte
+            Return Convert.ToByte(Value, p)
+        End Function
+
+        Private Function ToInt16(p As IFormatProvider) As Short Implements IConvertible.ToInt16
+            Return Convert.ToInt16(Value, p)
+        End Function
+
+        Private Function ToUInt16(p As IFormatProvider) As UShort Implements IConvertible.ToUInt16
+            Return Convert.ToUInt16(Value, p)
+        End Function
+
+        Private Function ToInt32(p As IFormatProvider) As Integer Implements IConvertible.ToInt32
+            Return Convert.ToInt32(Value, p)
+        End Function
+
+        Private Function ToUInt32(p As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
+            Return Convert.ToUInt32(Value, p)
+        End Function
+
+        Private Function ToInt64(p As IFormatProvider) As Long Implements IConvertible.ToInt64
+            Return Convert.ToInt64(Value, p)
+        End Function
+
+        Private Function ToUInt64(p As IFormatProvider) As ULong Implements IConvertible.ToUInt64
+            Return Convert.ToUInt64(Value, p)
+        End Function
+
+        Private Function ToSingle(p As IFormatProvider) As Single Implements IConvertible.ToSingle
+            Return Convert.ToSingle(Value, p)
+        End Function
+
+        Private Function ToDouble(p As IFormatProvider) As Double Implements IConvertible.ToDouble
+            Return Convert.ToDouble(Value, p)
+        End Function
+
+        Private Function ToDecimal(p As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
+            Return Convert.ToDecimal(Value, p)
+        End Function
+
+        Private Function ToDateTime(p As IFormatProvider) As Date Implements IConvertible.ToDateTime
+            Return Convert.ToDateTime(Value, p)
+        End Function
+
+        Private Function ToText(p As IFormatProvider) As String Implements IConvertible.ToString
+            Return Convert.ToString(Value, p)
+        End Function
+
+        Private Function ToType(t As Type, p As IFormatProvider) As Object Implements IConvertible.ToType
+            Return Convert.ChangeType(Value, t, p)
         End Function
     End Class
 
@@ -197,7 +285,19 @@ Namespace ADODB
         End Property
     End Class
 
+    ' The Recordset's interface, as a variable may be declared
+    Public Interface _Recordset
+        Property ActiveConnection As Object
+        ReadOnly Property Fields As Fields
+        ReadOnly Property EOF As Boolean
+        Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenUnspecified, Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified, Optional Options As Integer = -1)
+        Sub MoveFirst()
+        Sub MoveNext()
+        Sub Close()
+    End Interface
+
     Public Class Recordset
+        Implements _Recordset
         Private rows As List(Of Object())
         Private changed As New Dictionary(Of Integer, Object)
         Private conn As Connection
@@ -205,9 +305,9 @@ Namespace ADODB
         Private pos As Integer
         Private counted As Boolean
 
-        Public Property ActiveConnection As Object
+        Public Property ActiveConnection As Object Implements _Recordset.ActiveConnection
         Public Property CursorLocation As CursorLocationEnum
-        Public ReadOnly Property Fields As New Fields
+        Public ReadOnly Property Fields As New Fields Implements _Recordset.Fields
 
         Default Public ReadOnly Property Item(Index As Object) As Field
             Get
@@ -216,7 +316,7 @@ Namespace ADODB
         End Property
 
         ' Source: T-SQL text or a Command; ActiveConnection: a Connection (else the one set before)
-        Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenUnspecified, Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified, Optional Options As Integer = -1)
+        Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenUnspecified, Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified, Optional Options As Integer = -1) Implements _Recordset.Open
             If rows IsNot Nothing Then Throw Err("Operation is not allowed when the object is open.")
             Dim values As IList = Nothing
             Dim cmd = TryCast(Source, Command)
@@ -235,8 +335,9 @@ Namespace ADODB
                     Do While r.FieldCount = 0 AndAlso r.NextResult()
                     Loop
                     Fields.List.Clear()
+                    Dim names = TSql.Names(conn.Session, sql, Enumerable.Range(0, r.FieldCount).Select(Function(i) r.GetName(i)).ToArray())
                     For i = 0 To r.FieldCount - 1
-                        Fields.List.Add(New Field(Me, i, r.GetName(i)))
+                        Fields.List.Add(New Field(Me, i, names(i)))
                     Next
                     Do While r.Read()
                         Dim row(r.FieldCount - 1) As Object
@@ -253,7 +354,7 @@ Namespace ADODB
             changed.Clear()
         End Sub
 
-        Public Sub Close()
+        Public Sub Close() Implements _Recordset.Close
             If rows Is Nothing Then Throw Closed()
             rows = Nothing
         End Sub
@@ -270,7 +371,7 @@ Namespace ADODB
             End Get
         End Property
 
-        Public ReadOnly Property EOF As Boolean
+        Public ReadOnly Property EOF As Boolean Implements _Recordset.EOF
             Get
                 Return pos >= Opened.Count
             End Get
@@ -293,7 +394,7 @@ Namespace ADODB
             End Set
         End Property
 
-        Public Sub MoveFirst()
+        Public Sub MoveFirst() Implements _Recordset.MoveFirst
             Opened()
             Leave()
             pos = 0
@@ -304,7 +405,7 @@ Namespace ADODB
             pos = Opened.Count - 1
         End Sub
 
-        Public Sub MoveNext()
+        Public Sub MoveNext() Implements _Recordset.MoveNext
             Leave()
             If EOF Then Throw Err("Either BOF or EOF is True, or the current record has been deleted. Requested operation requires a current record.")
             pos += 1
@@ -341,7 +442,7 @@ Namespace ADODB
                         Loop
                     End Using
                 End Using
-                Dim where = Fields.List.FindAll(Function(f) keys.Contains(f.Name))
+                Dim where = Fields.List.FindAll(Function(f) keys.Contains(f.Name.ToLowerInvariant()))
                 If where.Count = 0 OrElse where.Count <> keys.Count Then where = Fields.List.FindAll(Function(f) Not TypeOf row(Fields.List.IndexOf(f)) Is Byte())
                 Dim values As New List(Of Object), sets As New List(Of String), conds As New List(Of String)
                 For Each kv In changed
@@ -371,7 +472,7 @@ Namespace ADODB
         End Sub
 
         Private Shared Function Quote(name As String) As String
-            Return """" & name.Replace("""", """""") & """"
+            Return """" & name.ToLowerInvariant().Replace("""", """""") & """"
         End Function
 
         Private Function Opened() As List(Of Object())

@@ -119,7 +119,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return Run("ExecuteReader", Function(c) New OleDbDataReader(c.ExecuteReader()))
+            Return Run("ExecuteReader", Function(c) New OleDbDataReader(c.ExecuteReader(), c.Connection, CommandText))
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -139,9 +139,14 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataReader
         Private ReadOnly r As NpgsqlDataReader
+        Private ReadOnly session As NpgsqlConnection
+        Private ReadOnly sql As String
+        Private names As String()
 
-        Friend Sub New(reader As NpgsqlDataReader)
+        Friend Sub New(reader As NpgsqlDataReader, conn As NpgsqlConnection, text As String)
             r = reader
+            session = conn
+            sql = text
         End Sub
 
         Public Function Read() As Boolean
@@ -154,6 +159,7 @@ Namespace Global.System.Data.OleDb
 
         Public Function NextResult() As Boolean
             Try
+                names = Nothing
                 Return r.NextResult()
             Catch ex As Exception
                 Throw OleDbException.From(ex)
@@ -172,8 +178,10 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        ' as SQL Server names the column (see TSql.Names)
         Public Function GetName(ordinal As Integer) As String
-            Return r.GetName(ordinal)
+            If names Is Nothing Then names = TSql.Names(session, sql, Enumerable.Range(0, r.FieldCount).Select(Function(i) r.GetName(i)).ToArray())
+            Return names(ordinal)
         End Function
 
         ' by name without regard to case, or by position
@@ -210,7 +218,8 @@ Namespace Global.System.Data.OleDb
         Public Property SelectCommand As OleDbCommand
 
         Public Function Fill(dataTable As DataTable) As Integer
-            Return SelectCommand.Run("Fill", Function(c) New NpgsqlDataAdapter(c).Fill(dataTable))
+            Dim fresh = dataTable.Columns.Count = 0
+            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataTable), c, If(fresh, dataTable, Nothing)))
         End Function
 
         Public Function Fill(dataSet As DataSet) As Integer
@@ -218,7 +227,18 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
-            Return SelectCommand.Run("Fill", Function(c) New NpgsqlDataAdapter(c).Fill(dataSet, srcTable))
+            Dim fresh = Not dataSet.Tables.Contains(srcTable)
+            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataSet, srcTable), c, If(fresh, dataSet.Tables(srcTable), Nothing)))
+        End Function
+
+        ' names the columns of a table that Fill made as SQL Server would (see TSql.Names); gives back count
+        Private Function Named(count As Integer, c As NpgsqlCommand, table As DataTable) As Integer
+            If table Is Nothing Then Return count
+            Dim names = TSql.Names(c.Connection, SelectCommand.CommandText, table.Columns.Cast(Of DataColumn)().Select(Function(x) x.ColumnName).ToArray())
+            For i = 0 To names.Length - 1
+                table.Columns(i).ColumnName = names(i)
+            Next
+            Return count
         End Function
 
         ' the rows of an ADODB Recordset, from its current row on, into table srcTable of dataSet

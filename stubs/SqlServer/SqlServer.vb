@@ -2,7 +2,8 @@
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
 ' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
-' names, T-SQL type names and DDL), binds values, and gives SQL Server's native error numbers.
+' names, T-SQL type names and DDL), binds values, gives SQL Server's native error numbers, and names
+' result columns as SQL Server would (PostgreSQL gives them in lower case).
 Imports System.Globalization
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -75,6 +76,8 @@ Namespace SqlServerStandIn
             Dim db As String = Nothing
             Dim text = Translate(sql, db)
             If db IsNot Nothing Then conn.ChangeDatabase(db)
+            If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW)\b", Opt) Then Record(conn, Declared(Tokens(sql)))
+            Columns(conn, True)
             If text.Trim(" "c, ";"c, ControlChars.Cr, ControlChars.Lf, ControlChars.Tab) = "" Then text = "SELECT NULL WHERE FALSE"
             Dim cmd As New NpgsqlCommand(text, conn)
             If timeout > 0 Then cmd.CommandTimeout = timeout
@@ -218,6 +221,141 @@ Namespace SqlServerStandIn
                 s = before & "; " & s.Substring(ms(k).Index)
             Next
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
+        End Function
+
+        ' Result column names. PostgreSQL gives them in lower case, SQL Server as the statement spells them
+        ' (an alias or column in the select list), else as the table's DDL did. The DDL spellings are kept in
+        ' sys.tsql_columns (tbl, col, spelling), which Command() writes when CREATE TABLE, ALTER TABLE ...
+        ' ADD or CREATE VIEW passes, and reads once per database into spellings: table -> column -> spelling
+        ' (in lower case; under "" each column's first spelling in any table).
+        Private Shared ReadOnly spellings As New Dictionary(Of String, Dictionary(Of String, Dictionary(Of String, String)))
+        Private Const Stmts As String = " SELECT INSERT UPDATE DELETE CREATE ALTER DROP EXEC EXECUTE IF SET USE GO PRINT DECLARE RETURN "
+        Private Const Ends As String = " FROM INTO WHERE UNION EXCEPT INTERSECT ORDER GROUP HAVING OPTION FOR" & Stmts
+
+        ' the names SQL Server gives the result columns of T-SQL text sql that PostgreSQL named pg
+        Public Shared Function Names(conn As NpgsqlConnection, sql As String, pg As String()) As String()
+            Dim t = Tokens(sql), d = Columns(conn, False), k = t.FindIndex(Function(x) x.Equals("SELECT", StringComparison.OrdinalIgnoreCase))
+            Dim named = t.ConvertAll(AddressOf Name), sel = If(k < 0, New List(Of String), Items(t, k + 1, Ends).ConvertAll(AddressOf Output))
+            Dim star = sel.IndexOf("*"), tail = sel.Count - 1 - sel.LastIndexOf("*"), r(pg.Length - 1) As String
+            For i = 0 To pg.Length - 1
+                Dim p = pg(i).ToLowerInvariant(), j = If(star < 0 OrElse i < star, i, If(pg.Length - i <= tail, sel.Count - pg.Length + i, -1))
+                If j >= 0 AndAlso j < sel.Count AndAlso String.Equals(sel(j), p, StringComparison.OrdinalIgnoreCase) Then r(i) = sel(j)
+                For Each x In named
+                    If r(i) Is Nothing AndAlso x IsNot Nothing AndAlso d.ContainsKey(x.ToLowerInvariant()) Then d(x.ToLowerInvariant()).TryGetValue(p, r(i))
+                Next
+                If r(i) Is Nothing Then r(i) = named.Find(Function(x) String.Equals(x, p, StringComparison.OrdinalIgnoreCase))
+                If r(i) Is Nothing AndAlso Not d("").TryGetValue(p, r(i)) Then r(i) = pg(i)
+            Next
+            Return r
+        End Function
+
+        ' the spellings of conn's database, read from sys.tsql_columns the first time (load: conn is free)
+        Private Shared Function Columns(conn As NpgsqlConnection, load As Boolean) As Dictionary(Of String, Dictionary(Of String, String))
+            Dim key = conn.Host & ":" & conn.Port & "/" & conn.Database, d As Dictionary(Of String, Dictionary(Of String, String)) = Nothing
+            SyncLock spellings
+                If spellings.TryGetValue(key, d) Then Return d
+            End SyncLock
+            d = New Dictionary(Of String, Dictionary(Of String, String)) From {{"", New Dictionary(Of String, String)}}
+            If Not load Then Return d
+            Try
+                Using c As New NpgsqlCommand("SELECT tbl, col, spelling FROM sys.tsql_columns ORDER BY tbl, col", conn), r = c.ExecuteReader()
+                    Do While r.Read()
+                        Add(d, r.GetString(0), r.GetString(1), r.GetString(2))
+                    Loop
+                End Using
+            Catch ex As PostgresException
+            End Try
+            SyncLock spellings
+                spellings(key) = d
+            End SyncLock
+            Return d
+        End Function
+
+        Private Shared Sub Add(d As Dictionary(Of String, Dictionary(Of String, String)), table As String, col As String, spelling As String)
+            If Not d.ContainsKey(table) Then d(table) = New Dictionary(Of String, String)
+            d(table)(col) = spelling
+            If Not d("").ContainsKey(col) Then d("")(col) = spelling
+        End Sub
+
+        ' keeps the spellings cols ({table, column}) in sys.tsql_columns and in spellings
+        Private Shared Sub Record(conn As NpgsqlConnection, cols As List(Of String()))
+            Dim seen As New Dictionary(Of String, String())
+            For Each c In cols
+                seen(c(0).ToLowerInvariant() & ControlChars.Tab & c(1).ToLowerInvariant()) = {c(0).ToLowerInvariant(), c(1).ToLowerInvariant(), c(1)}
+            Next
+            If seen.Count = 0 Then Return
+            Dim d = Columns(conn, True), v As New List(Of String())(seen.Values)
+            Try
+                Using c As New NpgsqlCommand("INSERT INTO sys.tsql_columns SELECT * FROM unnest(@p1::text[], @p2::text[], @p3::text[]) ON CONFLICT (tbl, col) DO UPDATE SET spelling = excluded.spelling", conn)
+                    For i = 0 To 2
+                        Dim n = i
+                        c.Parameters.AddWithValue("p" & (n + 1), v.ConvertAll(Function(x) x(n)).ToArray())
+                    Next
+                    c.ExecuteNonQuery()
+                End Using
+                v.ForEach(Sub(x) Add(d, x(0), x(1), x(2)))
+            Catch ex As PostgresException
+            End Try
+        End Sub
+
+        ' {table, column} of the columns that a CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW in t names
+        Private Shared Function Declared(t As List(Of String)) As List(Of String())
+            Dim r As New List(Of String())
+            For k = 0 To t.Count - 4
+                Dim verb = t(k).ToUpperInvariant(), what = t(k + 1).ToUpperInvariant(), j = k + 2
+                If (verb <> "CREATE" AndAlso verb <> "ALTER") OrElse (what <> "TABLE" AndAlso what <> "VIEW") Then Continue For
+                Do While j + 2 < t.Count AndAlso t(j + 1) = "."
+                    j += 2
+                Loop
+                Dim table = Name(t(j)), cols As New List(Of String)
+                If table Is Nothing OrElse table.StartsWith("#") OrElse j + 2 >= t.Count Then Continue For
+                Dim nx = t(j + 1).ToUpperInvariant()
+                If what = "VIEW" AndAlso nx = "AS" AndAlso t(j + 2).ToUpperInvariant() = "SELECT" Then
+                    cols = Items(t, j + 3, Ends).ConvertAll(AddressOf Output)
+                ElseIf what = "TABLE" AndAlso ((verb = "CREATE" AndAlso nx = "(") OrElse (verb = "ALTER" AndAlso nx = "ADD")) Then
+                    cols = Items(t, j + 2, If(verb = "CREATE", "", Stmts)).ConvertAll(Function(c) If(c.Count = 0 OrElse " CONSTRAINT PRIMARY UNIQUE FOREIGN CHECK INDEX ".Contains(" " & c(0).ToUpperInvariant() & " "), Nothing, Name(c(0))))
+                End If
+                For Each c In cols
+                    If c IsNot Nothing AndAlso c <> "*" Then r.Add({table, c})
+                Next
+            Next
+            Return r
+        End Function
+
+        ' T-SQL's tokens without its comments: 'text', [name], "name", words and single marks
+        Private Shared Function Tokens(sql As String) As List(Of String)
+            Dim r As New List(Of String)
+            For Each m As Match In Regex.Matches(sql, "'(?:[^']|'')*'|""(?:[^""]|"""")*""|\[(?:[^\]]|\]\])*\]|--[^\n]*|/\*.*?(?:\*/|$)|[\w@#$]+|\S", RegexOptions.Singleline)
+                If Not m.Value.StartsWith("--") AndAlso Not m.Value.StartsWith("/*") Then r.Add(m.Value)
+            Next
+            Return r
+        End Function
+
+        ' the name a token gives, Nothing if it gives none
+        Private Shared Function Name(t As String) As String
+            If t.Length > 1 AndAlso t(0) = "["c Then Return t.Substring(1, t.Length - 2).Replace("]]", "]")
+            If t.Length > 1 AndAlso t(0) = """"c Then Return t.Substring(1, t.Length - 2).Replace("""""", """")
+            Return If(Regex.IsMatch(t, "^[A-Za-z_#][\w@#$]*$"), t, Nothing)
+        End Function
+
+        ' the name a select-list item gives its column: its last name (alias or column), or * for all of a table's
+        Private Shared Function Output(item As List(Of String)) As String
+            If item.Count = 0 Then Return Nothing
+            Return If(item(item.Count - 1) = "*", "*", Name(item(item.Count - 1)))
+        End Function
+
+        ' the comma-separated items of tokens from k on, up to the ")" that closes them, ";" or a word of ends
+        Private Shared Function Items(t As List(Of String), k As Integer, ends As String) As List(Of List(Of String))
+            Dim r As New List(Of List(Of String)) From {New List(Of String)}
+            Dim depth = 0
+            For i = k To t.Count - 1
+                Dim x = t(i)
+                If x = "(" Then depth += 1
+                If x = ")" Then depth -= 1
+                If depth < 0 OrElse (depth = 0 AndAlso (x = ";" OrElse ends.Contains(" " & x.ToUpperInvariant() & " "))) Then Exit For
+                If depth = 0 AndAlso x = "," Then r.Add(New List(Of String)) Else r(r.Count - 1).Add(x)
+            Next
+            Return r
         End Function
 
         ' [name]: as it is where PostgreSQL takes it bare (it folds it to lower case), else quoted in lower case

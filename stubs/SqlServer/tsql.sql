@@ -129,6 +129,12 @@ CREATE OR REPLACE FUNCTION tsql_style(d timestamp, style integer) RETURNS text L
     ELSE to_char(d, 'Mon ') || lpad(extract(day FROM d)::text, 2) || to_char(d, ' YYYY ')
       || lpad(to_char(d, 'FMHH12:MI'), 5) || to_char(d, 'AM') END $$;
 
+-- the spelling that CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW gave each column (PostgreSQL keeps
+-- names in lower case): SqlServer.vb writes it, and names result columns as SQL Server would by it
+CREATE TABLE IF NOT EXISTS sys.tsql_columns (tbl text, col text, spelling text NOT NULL, PRIMARY KEY (tbl, col));
+GRANT USAGE ON SCHEMA sys TO PUBLIC;
+GRANT SELECT, INSERT, UPDATE ON sys.tsql_columns TO PUBLIC;
+
 -- @@IDENTITY, @@LANGID, @@LANGUAGE (SqlServer.vb turns @@NAME into tsql_name())
 CREATE OR REPLACE FUNCTION tsql_identity() RETURNS numeric LANGUAGE plpgsql VOLATILE AS $$
 BEGIN

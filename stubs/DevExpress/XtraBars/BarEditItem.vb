@@ -52,13 +52,13 @@ Namespace DevExpress.XtraBars
 
         Friend Overrides Function CreateView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
             Dim editor = If(mEdit Is Nothing, New XtraEditors.TextEdit, mEdit.CreateEditor())
-            Dim label As New Label With {.AutoSize = True, .Dock = DockStyle.Left, .TextAlign = ContentAlignment.MiddleLeft}
+            Dim label As New Label With {.UseMnemonic = False, .AutoSize = True, .Dock = DockStyle.Left, .TextAlign = ContentAlignment.MiddleLeft}
             Dim panel As New Panel With {.Height = Math.Max(editor.Height, 20)}
             editor.Dock = DockStyle.Left
             panel.Controls.Add(editor)
             panel.Controls.Add(label)
             AddHandler editor.Enter, Sub()
-                                         Dim e As New ItemCancelEventArgs(Me)
+                                         Dim e As New ItemCancelEventArgs
                                          RaiseEvent ShowingEditor(Sender, e)
                                          If e.Cancel Then panel.Parent?.Focus()
                                      End Sub

@@ -29,19 +29,14 @@ Namespace DevExpress.XtraBars
 
     Public Class ItemClickEventArgs
         Inherits EventArgs
-        Public Sub New(item As BarItem, link As BarItemLink)
-            Me.Item = item : Me.Link = link
-        End Sub
-        Public ReadOnly Property Item As BarItem
-        Public ReadOnly Property Link As BarItemLink
-    End Class
-
-    Public Class ItemCancelEventArgs
-        Inherits CancelEventArgs
         Public Sub New(item As BarItem)
             Me.Item = item
         End Sub
         Public ReadOnly Property Item As BarItem
+    End Class
+
+    Public Class ItemCancelEventArgs
+        Inherits CancelEventArgs
     End Class
 
     Public Class ListItemClickEventArgs
@@ -162,7 +157,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Friend Overridable Sub OnClick(link As BarItemLink)
-            Dim e As New ItemClickEventArgs(Me, link)
+            Dim e As New ItemClickEventArgs(Me)
             RaiseEvent ItemPress(Sender, e)
             RaiseEvent ItemClick(Sender, e)
             Dim r = TryCast(Manager, RibbonControl)
@@ -189,7 +184,7 @@ Namespace DevExpress.XtraBars
         End Function
 
         Friend Overridable Sub UpdateView(link As BarItemLink, v As ToolStripItem)
-            v.Text = link.Caption
+            v.Text = link.Caption.Replace("&", "&&")
             Dim large = (RibbonStyle And RibbonItemStyles.Large) <> 0 AndAlso mLargeGlyph IsNot Nothing AndAlso TypeOf v.Owner Is RibbonBody
             v.Image = If(large, mLargeGlyph, mGlyph)
             v.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
@@ -246,7 +241,7 @@ Namespace DevExpress.XtraBars
                     Next
                 End If
                 Changed()
-                RaiseEvent DownChanged(Sender, New ItemClickEventArgs(Me, Nothing))
+                RaiseEvent DownChanged(Sender, New ItemClickEventArgs(Me))
             End Set
         End Property
 
@@ -310,7 +305,7 @@ Namespace DevExpress.XtraBars
             If value = mChecked Then Return
             mChecked = value
             Changed()
-            RaiseEvent CheckedChanged(Sender, New ItemClickEventArgs(Me, link))
+            RaiseEvent CheckedChanged(Sender, New ItemClickEventArgs(Me))
         End Sub
 
         Friend Overrides Sub OnClick(link As BarItemLink)
@@ -395,7 +390,7 @@ Namespace DevExpress.XtraBars
                                               BarItemLinkCollection.ClearStrip(v.DropDownItems)
                                               For i = 0 To ItemLinks.Count - 1
                                                   Dim index = i
-                                                  Dim m As New ToolStripMenuItem(ItemLinks(i).Caption) With {.Available = ItemLinks(i).Visible, .Checked = i = ItemIndex}
+                                                  Dim m As New ToolStripMenuItem(ItemLinks(i).Caption.Replace("&", "&&")) With {.Available = ItemLinks(i).Visible, .Checked = i = ItemIndex}
                                                   AddHandler m.Click, Sub() OnListItemClick(index, link)
                                                   v.DropDownItems.Add(m)
                                               Next

@@ -53,7 +53,7 @@ Namespace DevExpress.XtraEditors
 
         ' The Windows Forms control this editor shows, and the settings object it owns.
         Protected Overridable Function CreateInner() As Control
-            Return New TextBox
+            Return New Mask.TextBoxMaskBox
         End Function
         Protected Overridable Function CreateProperties() As RepositoryItem
             Return New RepositoryItem

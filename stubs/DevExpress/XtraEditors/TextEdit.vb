@@ -126,7 +126,7 @@ Namespace DevExpress.XtraEditors
         Inherits TextEdit
 
         Protected Overrides Function CreateInner() As Control
-            Return New TextBox With {.Multiline = True, .AcceptsReturn = True, .ScrollBars = ScrollBars.Vertical}
+            Return New Mask.TextBoxMaskBox With {.Multiline = True, .AcceptsReturn = True, .ScrollBars = ScrollBars.Vertical}
         End Function
         Protected Overrides Function CreateProperties() As RepositoryItem
             Return New RepositoryItemMemoEdit

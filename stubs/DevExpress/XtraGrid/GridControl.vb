@@ -89,7 +89,7 @@ Namespace DevExpress.XtraGrid
         ' Shows a master row's detail rows in a table below the master's.
         Friend Sub ShowDetail(master As ColumnView, detail As ColumnView)
             CloseDetails(master.Surface)
-            Dim s As New GridSurface(Me) With {.Dock = DockStyle.Bottom, .Height = Math.Max(80, Height \ 3), .ContextMenuStrip = ContextMenuStrip}
+            Dim s As New GridSurface(Me) With {.Dock = DockStyle.Bottom, .Height = Math.Max(80, Height \ 3), .ContextMenuStrip = ContextMenuStrip, .TabStop = TabStop}
             Controls.Add(s)
             detail.Attach(s)
         End Sub
@@ -140,10 +140,10 @@ Namespace DevExpress.XtraGrid
             Next
         End Sub
 
-        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
-            MyBase.OnEnabledChanged(e)
+        Protected Overrides Sub OnTabStopChanged(e As EventArgs)
+            MyBase.OnTabStopChanged(e)
             For Each s In Controls.OfType(Of GridSurface)()
-                s.DefaultCellStyle.ForeColor = If(Enabled, SystemColors.ControlText, SystemColors.GrayText)
+                s.TabStop = TabStop
             Next
         End Sub
 

@@ -21,9 +21,7 @@ Namespace DevExpress.XtraNavBar
     Public Class NavBarLinkEventArgs
         Inherits EventArgs
         Public Sub New(link As NavBarItemLink)
-            Me.Link = link
         End Sub
-        Public ReadOnly Property Link As NavBarItemLink
     End Class
 
     Public Class NavBarGroupEventArgs
@@ -132,7 +130,7 @@ Namespace DevExpress.XtraNavBar
         Private Function Header(group As NavBarGroup) As Button
             Dim b As Button = Nothing
             If Not mHeaders.TryGetValue(group, b) Then
-                b = New Button With {.FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft, .ImageAlign = ContentAlignment.MiddleLeft, .TextImageRelation = TextImageRelation.ImageBeforeText}
+                b = New Button With {.UseMnemonic = False, .FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft, .ImageAlign = ContentAlignment.MiddleLeft, .TextImageRelation = TextImageRelation.ImageBeforeText}
                 AddHandler b.Click, Sub() OnHeaderClick(group)
                 mHeaders(group) = b
                 Controls.Add(b)
@@ -143,7 +141,7 @@ Namespace DevExpress.XtraNavBar
         Private Function LinkLabelOf(link As NavBarItemLink) As LinkLabel
             Dim l As LinkLabel = Nothing
             If Not mLabels.TryGetValue(link, l) Then
-                l = New LinkLabel With {.LinkBehavior = LinkBehavior.HoverUnderline, .TextAlign = ContentAlignment.MiddleLeft}
+                l = New LinkLabel With {.UseMnemonic = False, .LinkBehavior = LinkBehavior.HoverUnderline, .TextAlign = ContentAlignment.MiddleLeft}
                 AddHandler l.LinkClicked, Sub() OnLinkClicked(link)
                 mLabels(link) = l
                 Controls.Add(l)

@@ -26,19 +26,17 @@ Namespace DevExpress.XtraTab
 
     Public Class TabPageChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage : Me.Page = page
+        Public Sub New(page As XtraTabPage)
+            Me.Page = page
         End Sub
-        Public ReadOnly Property PrevPage As XtraTabPage
         Public ReadOnly Property Page As XtraTabPage
     End Class
 
     Public Class TabPageChangingEventArgs
         Inherits CancelEventArgs
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage : Me.Page = page
+        Public Sub New(page As XtraTabPage)
+            Me.Page = page
         End Sub
-        Public ReadOnly Property PrevPage As XtraTabPage
         Public ReadOnly Property Page As XtraTabPage
     End Class
 
@@ -95,18 +93,18 @@ Namespace DevExpress.XtraTab
                 Return mSelected
             End Get
             Set(value As XtraTabPage)
-                If value IsNot mSelected Then SetSelected(value, mSelected)
+                If value IsNot mSelected Then SetSelected(value)
             End Set
         End Property
 
-        Private Sub SetSelected(value As XtraTabPage, prev As XtraTabPage)
+        Private Sub SetSelected(value As XtraTabPage)
             If value IsNot Nothing AndAlso Not (TabPages.Contains(value) AndAlso value.PageVisible) Then Return
-            Dim e As New TabPageChangingEventArgs(prev, value)
+            Dim e As New TabPageChangingEventArgs(value)
             RaiseEvent SelectedPageChanging(Me, e)
             If e.Cancel Then Return
             mSelected = value
             PagesChanged()
-            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(prev, value))
+            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(value))
         End Sub
 
         Public Property SelectedTabPageIndex As Integer
@@ -126,7 +124,7 @@ Namespace DevExpress.XtraTab
             If mSelected Is Nothing OrElse Not mSelected.PageVisible Then
                 Dim visible = TabPages.Where(Function(p) p.PageVisible).ToList()
                 Dim pick = If(visible.LastOrDefault(Function(p) TabPages.IndexOf(p) < oldIndex), visible.FirstOrDefault())
-                If pick IsNot prev Then SetSelected(pick, prev)
+                If pick IsNot prev Then SetSelected(pick)
             End If
             PagesChanged()
         End Sub
@@ -149,10 +147,10 @@ Namespace DevExpress.XtraTab
                                             SelectedTabPage = page
                                             OnClick(EventArgs.Empty)
                                         End Sub
-                    AddHandler b.DoubleClick, Sub() BeginInvoke(New MethodInvoker(Sub() OnDoubleClick(EventArgs.Empty)))
+                    AddHandler b.DoubleClick, Sub() BeginInvoke(New MethodInvoker(Sub() If Not IsDisposed Then OnDoubleClick(EventArgs.Empty)))
                     mButtons(p) = b
                 End If
-                b.Text = p.Text
+                b.Text = p.Text.Replace("&", "&&")
                 b.ToolTipText = If(String.IsNullOrEmpty(p.Tooltip), p.ToolTipText, p.Tooltip)
                 b.Image = ImageAt(p.ImageIndex)
                 b.Enabled = p.PageEnabled

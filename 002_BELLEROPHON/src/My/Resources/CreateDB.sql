@@ -1,1 +1,2 @@
--- CreateDB: SQL script read through My.Resources.CreateDB
+CREATE DATABASE [BELLHELPDESK]
+GO

@@ -1,1 +1,8 @@
--- CreateHelpdeskData: SQL script read through My.Resources.CreateHelpdeskData
+USE [BELLHELPDESK]
+GO
+INSERT INTO [dbo].[agHELPDESKSTATUS] ([sSTATUS], [DONOTINCLUDE]) VALUES
+  ('OPEN', 0), ('BEING ACTIONED', 0), ('BEING MONITORED', 0), ('COMPLETED', 1), ('CANCELLED', 1)
+GO
+INSERT INTO [dbo].[agHELPDESKPRIORITY] ([SYSHELPDESKPRIORITY], [sPRIORITY]) VALUES
+  (1, 'URGENT'), (2, 'VERY HIGH'), (3, 'HIGH'), (4, 'MEDIUM'), (5, 'LOW'), (6, 'VERY LOW')
+GO

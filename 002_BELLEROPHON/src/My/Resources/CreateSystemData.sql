@@ -1,1 +1,45 @@
--- CreateSystemData: SQL script read through My.Resources.CreateSystemData
+USE [BELLHELPDESK]
+GO
+INSERT INTO [dbo].[agSERIALS] ([CODE], [VALUE]) VALUES ('TK', '*TRIALKEY*')
+GO
+INSERT INTO [dbo].[s3STAFFDEPARTMENTS] ([SYSID], [DEPARTMENT], [DeptEnabled]) VALUES (1, 'Administration', 1)
+GO
+INSERT INTO [dbo].[s3USER] ([SYSID], [USERNAME], [PASSWORD], [ENABLED], [ACCESSLEVEL], [ADDED], [showhelp]) VALUES
+  (1, 'ADMIN', '242A2E3B37', 1, 10, GETDATE(), 0),
+  (2, 'SYSTEM', '', 0, 0, GETDATE(), 0)
+GO
+INSERT INTO [dbo].[s3STAFF] ([SYSID], [USERid], [FORENAME], [SURNAME], [DEPARTMENT], [ENABLED]) VALUES
+  (1, 1, 'System', 'Administrator', 1, 1),
+  (2, 2, 'System', 'Alerts', 1, 0)
+GO
+INSERT INTO [dbo].[s3USERCUSTOM] ([SYSID], [USERID], [RGBRED], [RGBGREEN], [RGBBLUE], [SHOWSHORTCUTS]) VALUES (1, 1, 156, 194, 236, 0)
+GO
+INSERT INTO [dbo].[s3ORDERSTATUS] ([SYSID], [sCODE], [sDESCRIPTION], [sORDER]) VALUES
+  (1, 'ENQ', 'Enquiry', 1), (2, 'PORD', 'Pre-Order', 2), (3, 'LORD', 'Live Order', 3), (4, 'HORD', 'On Hold', 4),
+  (5, 'BORD', 'Blanket Order', 5), (6, 'DEL', 'Delivered', 6), (7, 'COMP', 'Complete', 7), (8, 'DEAD', 'Dead', 8)
+GO
+INSERT INTO [dbo].[s3ORDERPROGRESS] ([SYSID], [oCODE], [oDESCRIPTION], [oORDER]) VALUES
+  (1, 'ENQ', 'Enquiry', 1), (2, 'ONORD', 'On Order', 2), (3, 'APO', 'Amend Over', 3), (4, 'BATCH', 'Batched', 4),
+  (5, 'CUT', 'Cut', 5), (6, 'PICK', 'Picked', 6), (7, 'ASMBLY', 'Assembled', 7), (8, 'PACK', 'Packed', 8),
+  (9, 'MISS', 'Missing Parts', 9), (10, 'IBAY', 'In Bay', 10), (11, 'ADEL', 'Awaiting Delivery', 11),
+  (12, 'PDES', 'Part Despatched', 12), (13, 'DESP', 'Despatched', 13), (14, 'DELSIGN', 'Delivered Signed', 14),
+  (15, 'DELNOTSIGN', 'Delivered Not Signed', 15), (16, 'INV', 'Invoiced', 16), (17, 'COMP', 'Complete', 17)
+GO
+INSERT INTO [dbo].[s3ORDERTYPELEVEL3] ([SYSID], [lDESC]) VALUES (1, 'NORMAL'), (2, 'SERVICE'), (3, 'INTERNAL')
+GO
+INSERT INTO [dbo].[s3COSTCENTRES] ([SYSID], [CODE], [DESCRIPTION], [bDEFAULT], [bENABLED]) VALUES (1, 'GEN', 'General', 1, 1)
+GO
+INSERT INTO [dbo].[s3CUSTOMERSTATUS] ([SYSID], [STATUS]) VALUES (1, 'OK')
+GO
+INSERT INTO [dbo].[s3ZCONST] ([NAME], [sVAL]) VALUES ('SYSVATNAME', 'VAT')
+GO
+INSERT INTO [dbo].[s3EXTERNAL] ([SYSID], [eCODE], [eDESCRIPTION], [eVALUE], [eDEFRATE]) VALUES (1, 'S', 'Standard Rate', 20, 1), (2, 'Z', 'Zero Rate', 0, 0)
+GO
+INSERT INTO [dbo].[agCURRENCIES] ([SYSCURRENCIES], [sNAME], [sABBR], [sSYMBOL], [rEXCHRATE], [bHOMECURR]) VALUES (1, 'Pound Sterling', 'GBP', N'£', 1, 1)
+GO
+INSERT INTO [dbo].[s3GBDBVARS] ([SYSID], [iROW], [WEEKSTOPULL]) VALUES (1, 1, 2), (2, 2, 2), (3, 3, 100)
+GO
+INSERT INTO [dbo].[agSTOCKTRANSACTIONTYPE] ([SYSSTOCKTRANSACTIONTYPE], [sCODE], [sDESC]) VALUES
+  (1, 'ADJUST', 'ADJUSTMENT'), (2, 'BOOKIN', 'BOOK IN'), (3, 'BOOKOUT', 'BOOK OUT'), (4, 'GOODSIN', 'GOODS IN'),
+  (5, 'PURCHASE', 'PURCHASE ORDERS'), (6, 'SODEL', 'SO DELIVERY'), (7, 'STOCKTAKE', 'STOCK TAKE'), (8, 'PICKING', 'PICKING')
+GO

@@ -34,10 +34,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
     Public Class RibbonPageGroupEventArgs
         Inherits EventArgs
-        Public Sub New(group As RibbonPageGroup)
-            PageGroup = group
-        End Sub
-        Public ReadOnly Property PageGroup As RibbonPageGroup
     End Class
 
     Public Class RibbonQuickAccessToolbar
@@ -63,7 +59,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Private ReadOnly mBody As New RibbonBody
         Private ReadOnly mCaption As New ToolStripLabel With {.Alignment = ToolStripItemAlignment.Right}
         Private mSelected As RibbonPage, mMinimized As Boolean, mHeaders As ShowPageHeadersMode
-        Private mMenu As PopupMenu, mIcon As Bitmap, mPosted As Boolean
+        Private mMenu As PopupMenu, mIcon As Bitmap, mPosted As Boolean, mTopShown As Boolean = True, mBodyShown As Boolean, mAppCaption As String = ""
 
         Public Event ItemClick(sender As Object, e As ItemClickEventArgs)
         Public Event SelectedPageChanged As EventHandler
@@ -108,10 +104,11 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public Property ApplicationCaption As String
             Get
-                Return mCaption.Text
+                Return mAppCaption
             End Get
             Set(value As String)
-                mCaption.Text = value
+                mAppCaption = value
+                mCaption.Text = If(value, "").Replace("&", "&&") : Draw()
             End Set
         End Property
 
@@ -182,9 +179,10 @@ Namespace DevExpress.XtraBars.Ribbon
         ' Builds both strips again from the pages, groups and links.
         Private Sub DrawNow()
             mPosted = False
+            If IsDisposed Then Return
             BarItemLinkCollection.ClearStrip(mTop.Items)
             If mMenu IsNot Nothing Then
-                Dim b As New ToolStripButton(If(mIcon Is Nothing, "Menu", ""), mIcon)
+                Dim b As New ToolStripButton("Menu", mIcon)
                 AddHandler b.Click, Sub() mMenu.ShowPopup(mTop.PointToScreen(New Point(b.Bounds.Left, b.Bounds.Bottom)))
                 mTop.Items.Add(b)
             End If
@@ -192,7 +190,7 @@ Namespace DevExpress.XtraBars.Ribbon
             If mHeaders <> ShowPageHeadersMode.Hide Then
                 For Each p In Pages.Where(Function(x) x.Visible)
                     Dim page = p
-                    Dim b As New ToolStripButton(p.Text, p.Image) With {.Checked = p Is shown}
+                    Dim b As New ToolStripButton(p.Text.Replace("&", "&&"), p.Image) With {.Checked = p Is shown}
                     AddHandler b.Click, Sub() SelectedPage = page
                     mTop.Items.Add(b)
                 Next
@@ -205,19 +203,22 @@ Namespace DevExpress.XtraBars.Ribbon
                     g.ItemLinks.FillStrip(mBody.Items, False)
                     If g.ShowCaptionButton Then
                         Dim group = g
-                        Dim c As New ToolStripButton("…") With {.ToolTipText = g.Text}
+                        Dim c As New ToolStripButton("...") With {.ToolTipText = g.Text}
                         AddHandler c.Click, Sub() group.OnCaptionButtonClick()
                         mBody.Items.Add(c)
                     End If
                 Next
             End If
-            mBody.Visible = Not mMinimized AndAlso shown IsNot Nothing
+            mTopShown = mMenu IsNot Nothing OrElse mHeaders <> ShowPageHeadersMode.Hide OrElse mAppCaption <> ""
+            mBodyShown = Not mMinimized AndAlso shown IsNot Nothing
+            mTop.Visible = mTopShown
+            mBody.Visible = mBodyShown
             PerformLayout()
         End Sub
 
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             MyBase.OnLayout(e)
-            Dim h = mTop.Height + If(mBody.Visible, mBody.Height, 0)
+            Dim h = If(mTopShown, mTop.Height, 0) + If(mBodyShown, mBody.Height, 0)
             If Height <> h Then Height = h
         End Sub
 
@@ -357,7 +358,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Property
 
         Friend Sub OnCaptionButtonClick()
-            RaiseEvent CaptionButtonClick(Me, New RibbonPageGroupEventArgs(Me))
+            RaiseEvent CaptionButtonClick(Me, New RibbonPageGroupEventArgs)
         End Sub
 
         Private Sub Changed()

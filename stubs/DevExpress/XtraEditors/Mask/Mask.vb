@@ -2,6 +2,16 @@
 ' stand-in editors filter numeric input and format with the mask).
 Namespace DevExpress.XtraEditors.Mask
 
+    ' The text box inside a text editor; hover help finds its editor through OwnerEdit.
+    Public Class TextBoxMaskBox
+        Inherits TextBox
+        Public ReadOnly Property OwnerEdit As BaseEdit
+            Get
+                Return TryCast(Parent, BaseEdit)
+            End Get
+        End Property
+    End Class
+
     Public Enum MaskType
         None
         Simple

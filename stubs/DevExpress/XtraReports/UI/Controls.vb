@@ -62,6 +62,17 @@ Namespace DevExpress.XtraReports.UI
         Public ReadOnly Property Controls As XRControlCollection
         Public ReadOnly Property DataBindings As New XRBindingCollection
 
+        ' The report at the top of the chain of parents (Nothing when that top is no report).
+        Public ReadOnly Property RootReport As XtraReport
+            Get
+                Dim c As XRControl = Me
+                Do While c.Parent IsNot Nothing
+                    c = c.Parent
+                Loop
+                Return TryCast(c, XtraReport)
+            End Get
+        End Property
+
         Friend Sub RaiseBeforePrint()
             RaiseEvent BeforePrint(Me, New System.Drawing.Printing.PrintEventArgs())
         End Sub

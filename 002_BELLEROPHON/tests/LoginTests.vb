@@ -1,0 +1,64 @@
+Imports System.Windows.Forms
+
+' The start: the login form, on a database name that does not exist yet, offers to create it from
+' the program's own scripts; then the README's first user reaches the main window, and a wrong
+' password gets the program's own refusal.
+Public Class LoginDatabase
+    Public ReadOnly Name As String = "belltest" & DateTime.Now.ToString("MMddHHmmss")
+    Public ReadOnly CreationSaid As New MessageBoxes()
+
+    Public Sub New()
+        Dim login = LoginTests.OpenLogin(Name, LoginTests.FirstUser, LoginTests.FirstPassword)
+        CreationSaid.Run(Sub() login.button1.PerformClick())
+        login.Close()
+    End Sub
+End Class
+
+Public Class LoginTests
+    Implements IClassFixture(Of LoginDatabase)
+
+    Public Const FirstUser As String = "ADMIN"
+    Public Const FirstPassword As String = "admin"
+    Private ReadOnly db As LoginDatabase
+
+    Public Sub New(ByVal db As LoginDatabase)
+        Me.db = db
+    End Sub
+
+    Friend Shared Function OpenLogin(ByVal database As String, ByVal user As String, ByVal password As String) As frmBellerophonLog
+        Dim login As New frmBellerophonLog
+        login.Show()
+        login.chkboxServer.Checked = True
+        login.txtServerName.Text = "127.0.0.1"
+        login.chkboxChangeDB.Checked = True
+        login.cboxDBName.Text = database
+        login.tUser.Text = user
+        login.tPass.Text = password
+        Return login
+    End Function
+
+    <Fact>
+    Public Sub NewDatabaseIsCreatedThenFirstUserReachesMainWindow()
+        Assert.Contains(db.CreationSaid.Said, Function(s) s.Contains("created successfully"))
+        Dim login = OpenLogin(db.Name, FirstUser, FirstPassword)
+        Dim boxes As New MessageBoxes()
+        boxes.Run(Sub() login.button1.PerformClick())
+        Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible)
+        Assert.NotNull(main)
+        Assert.False(login.Visible)
+        Assert.True(main.nbcMain.Groups.Count > 0)
+        Assert.StartsWith("Welcome ", main.xtpWelcome.Text)
+        boxes.Run(Sub() main.Close())
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordIsRefused()
+        Dim login = OpenLogin(db.Name, FirstUser, "not the password")
+        Dim boxes As New MessageBoxes()
+        boxes.Run(Sub() login.button1.PerformClick())
+        Assert.Contains(boxes.Said, Function(s) s.StartsWith("Error in Login"))
+        Assert.True(login.Visible)
+        Assert.DoesNotContain(Application.OpenForms.OfType(Of frmBellerophon)(), Function(f) f.Visible)
+        login.Close()
+    End Sub
+End Class

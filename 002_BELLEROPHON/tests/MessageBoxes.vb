@@ -1,0 +1,42 @@
+Imports System.Windows.Forms
+
+' Answers the program's own message boxes (frmcMsgBox, frmMsgBoxOKNew) while a step runs, the way a
+' user would, and keeps what each one said.
+Public Class MessageBoxes
+    Public ReadOnly Said As New List(Of String)
+    Private ReadOnly answer As Integer
+
+    ' answer: 1 clicks each box's first button, 2 its second where it has one
+    Public Sub New(Optional ByVal answer As Integer = 1)
+        Me.answer = answer
+    End Sub
+
+    Public Sub Run(ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub() AnswerOpenBoxes()
+        t.Start()
+        Try
+            stepToRun()
+            For i As Integer = 1 To 5
+                Application.DoEvents()
+            Next
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    Private Sub AnswerOpenBoxes()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible Then Continue For
+            If TypeOf f Is frmcMsgBox Then
+                Dim box = DirectCast(f, frmcMsgBox)
+                Said.Add(box.Prompt)
+                If answer = 2 AndAlso box.Button2.Visible Then box.Button2.PerformClick() Else box.Button1.PerformClick()
+            ElseIf TypeOf f Is frmMsgBoxOKNew Then
+                Dim box = DirectCast(f, frmMsgBoxOKNew)
+                Said.Add(box.Prompt)
+                box.Button1.PerformClick()
+            End If
+        Next
+    End Sub
+End Class
