@@ -1,0 +1,70 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' A user's session for the job tests: the login form creates a new database of the edition's trial
+' and logs the README's first user in; tests then work the main window as a user does.
+Public MustInherit Class Session
+    Implements IDisposable
+
+    Public ReadOnly Main As frmBellerophon
+    Public ReadOnly Boxes As New MessageBoxes()
+
+    Protected Sub New(ByVal helpdesk As Boolean, ByVal crm As Boolean)
+        Dim db = If(crm, "bellcrm", "bellhd") & DateTime.Now.ToString("MMddHHmmss")
+        For i As Integer = 1 To 2   ' the first click creates the database, the second logs in
+            Dim login = LoginTests.OpenLogin(db, LoginTests.FirstUser, LoginTests.FirstPassword)
+            login.cboxHelpDeskVer.Checked = helpdesk
+            login.chCRM.Checked = crm
+            Boxes.Run(Sub() login.button1.PerformClick())
+        Next
+        Main = Application.OpenForms.OfType(Of frmBellerophon)().Single(Function(f) f.Visible)
+    End Sub
+
+    ' Clicks a navigation item as shown on screen: its group's header, then its link.
+    Public Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        Dim header = Main.nbcMain.Controls.OfType(Of Button)().Single(Function(b) b.Visible AndAlso b.Text = group)
+        Boxes.Run(Sub() header.PerformClick())
+        Dim link = Main.nbcMain.Controls.OfType(Of LinkLabel)().Single(Function(l) l.Visible AndAlso l.Text = item)
+        Dim onClicked = GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Boxes.Run(Sub() onClicked.Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))}))
+        Return Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' The first control of type T on a tab page, searched through its children.
+    Public Shared Function Find(Of T As Control)(ByVal parent As Control) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then Return DirectCast(c, T)
+            Dim inner = Find(Of T)(c)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Boxes.Run(Sub() Main.Close())
+    End Sub
+End Class
+
+Public Class HelpdeskSession
+    Inherits Session
+    Public Sub New()
+        MyBase.New(True, False)
+    End Sub
+End Class
+
+Public Class CrmSession
+    Inherits Session
+    Public Sub New()
+        MyBase.New(False, True)
+    End Sub
+End Class
+
+<CollectionDefinition("Helpdesk")>
+Public Class HelpdeskCollection
+    Implements ICollectionFixture(Of HelpdeskSession)
+End Class
+
+<CollectionDefinition("CRM")>
+Public Class CrmCollection
+    Implements ICollectionFixture(Of CrmSession)
+End Class
