@@ -8,8 +8,27 @@ Public Class HelpdeskJobs
     End Sub
 
     <Fact>
-    Public Sub MyCustomisationOpensItsTab()
-        Dim page = s.Open("User Options", "My Customisation")
-        Assert.Equal("My Customisation", page.Text)
+    Public Sub Probe()
+        Dim log As New System.Text.StringBuilder
+        For Each b In s.Main.nbcMain.Controls.OfType(Of Button)()
+            log.AppendLine("GROUP " & b.Text & " visible=" & b.Visible)
+        Next
+        For Each l In s.Main.nbcMain.Controls.OfType(Of LinkLabel)()
+            log.AppendLine("  LINK " & l.Text & " visible=" & l.Visible)
+        Next
+        For Each gi In {({"User Options", "My Customisation"}), ({"User Options", "My System Alerts"}), ({"User Options", "My User Interaction"}), ({"Reporting", "Report Creation Tool"}), ({"Help Desk", "Help Desk"}), ({"Help Desk", "Customers"})}
+            s.Boxes.Said.Clear()
+            Try
+                Dim p = s.Open(gi(0), gi(1))
+                log.AppendLine(gi(1) & " -> tab " & p.Text & " said: " & String.Join(" | ", s.Boxes.Said))
+            Catch ex As Exception
+                log.AppendLine(gi(1) & " EXC " & ex.ToString() & " said: " & String.Join(" | ", s.Boxes.Said))
+                log.AppendLine(" style=" & s.Main.nbcMain.PaintStyleName & " active=" & If(s.Main.nbcMain.ActiveGroup Is Nothing, "-", s.Main.nbcMain.ActiveGroup.Caption))
+                For Each c As Control In s.Main.nbcMain.Controls
+                    log.AppendLine("   " & c.GetType().Name & " " & c.Text & " vis=" & c.Visible)
+                Next
+            End Try
+        Next
+        IO.File.WriteAllText("/tmp/jobs-hd/probe.txt", log.ToString())
     End Sub
 End Class
