@@ -66,7 +66,8 @@ Public Class frmMsgBoxBigNew
     ''' the buttons end the dialog, by disposing it.
     ''' </summary>
     Private Sub frmcMsgBox_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        If Me.CloseMe = False Then e.Cancel = True
+        ' Mono raises Closing again once a button has disposed the box; a result then lets Mono re-enable the windows the dialog disabled.
+        If Me.IsDisposed Then Me.DialogResult = DialogResult.OK Else If Me.CloseMe = False Then e.Cancel = True
     End Sub
 
     ''' <summary>

@@ -58,7 +58,8 @@ Public Class frmMsgBoxOKNew
     ''' </summary>
     Private Sub frmcMsgBox_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
-        If Not (CloseMe) Then e.Cancel = True
+        ' Mono raises Closing again once a button has disposed the box; a result then lets Mono re-enable the windows the dialog disabled.
+        If IsDisposed Then DialogResult = DialogResult.OK Else If Not (CloseMe) Then e.Cancel = True
 
     End Sub
 

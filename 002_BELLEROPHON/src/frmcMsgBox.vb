@@ -81,7 +81,10 @@ Public Class frmcMsgBox
     ''' buttons dismiss the form with Dispose instead.
     ''' </summary>
     Private Sub frmcMsgBox_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        If CloseMe = False Then
+        ' Mono raises Closing again once a button has disposed the box; a result then lets Mono re-enable the windows the dialog disabled.
+        If IsDisposed Then
+            DialogResult = DialogResult.OK
+        ElseIf CloseMe = False Then
             e.Cancel = True
         End If
     End Sub

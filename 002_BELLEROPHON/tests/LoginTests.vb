@@ -6,11 +6,11 @@ Imports System.Windows.Forms
 Public Class LoginDatabase
     Public ReadOnly Name As String = "belltest" & DateTime.Now.ToString("MMddHHmmss")
     Public ReadOnly CreationSaid As New MessageBoxes()
+    Public ReadOnly Login As frmBellerophonLog
 
     Public Sub New()
-        Dim login = LoginTests.OpenLogin(Name, LoginTests.FirstUser, LoginTests.FirstPassword)
-        CreationSaid.Run(Sub() login.button1.PerformClick())
-        login.Close()
+        Login = LoginTests.OpenLogin(Name, LoginTests.FirstUser, LoginTests.FirstPassword)
+        CreationSaid.Run(Sub() Login.button1.PerformClick())
     End Sub
 End Class
 
@@ -40,7 +40,8 @@ Public Class LoginTests
     <Fact>
     Public Sub NewDatabaseIsCreatedThenFirstUserReachesMainWindow()
         Assert.Contains(db.CreationSaid.Said, Function(s) s.Contains("created successfully"))
-        Dim login = OpenLogin(db.Name, FirstUser, FirstPassword)
+        ' the user logs in again on the same form
+        Dim login = db.Login
         Dim boxes As New MessageBoxes()
         boxes.Run(Sub() login.button1.PerformClick())
         Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible)
