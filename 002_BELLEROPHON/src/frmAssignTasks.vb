@@ -94,6 +94,7 @@ Public Class frmAssignTasks
     End Function
 
     Private Sub frmTasks_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Call popLB()
         Call assignTaskScreen()
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' Answers the program's own message boxes (frmcMsgBox, frmMsgBoxOKNew) while a step runs, the way a
+' Answers the program's own message boxes (frmcMsgBox, frmcMsgBoxBig, frmMsgBoxOKNew) while a step runs, the way a
 ' user would, and keeps what each one said.
 Public Class MessageBoxes
     Public ReadOnly Said As New List(Of String)
@@ -32,6 +32,10 @@ Public Class MessageBoxes
                 Dim box = DirectCast(f, frmcMsgBox)
                 Said.Add(box.Prompt)
                 If answer = 2 AndAlso box.Button2.Visible Then box.Button2.PerformClick() Else box.Button1.PerformClick()
+            ElseIf TypeOf f Is frmcMsgBoxBig Then
+                Dim box = DirectCast(f, frmcMsgBoxBig)
+                Said.Add(box.Prompt)
+                box.Button1.PerformClick()
             ElseIf TypeOf f Is frmMsgBoxOKNew Then
                 Dim box = DirectCast(f, frmMsgBoxOKNew)
                 Said.Add(box.Prompt)

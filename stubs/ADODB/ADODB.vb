@@ -323,7 +323,7 @@ Namespace ADODB
             If cmd IsNot Nothing Then
                 Source = cmd.CommandText
                 values = cmd.Parameters.List.ConvertAll(Function(p) p.Value)
-                If ActiveConnection Is Nothing Then ActiveConnection = cmd.ActiveConnection
+                If ActiveConnection Is Nothing OrElse ActiveConnection Is Type.Missing Then ActiveConnection = cmd.ActiveConnection
             End If
             If ActiveConnection IsNot Nothing Then Me.ActiveConnection = ActiveConnection
             conn = TryCast(Me.ActiveConnection, Connection)

@@ -2,7 +2,8 @@
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
 ' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
-' names, T-SQL type names and DDL), binds values, gives SQL Server's native error numbers, and names
+' names, T-SQL type names and DDL, AS 'alias', alias = x, a bare LIMIT, '' and a time alone as a
+' datetime column's value), binds values, gives SQL Server's native error numbers, and names
 ' result columns as SQL Server would (PostgreSQL gives them in lower case).
 Imports System.Globalization
 Imports System.Text
@@ -74,9 +75,14 @@ Namespace SqlServerStandIn
         ' A leading USE db switches conn to that database.
         Public Shared Function Command(conn As NpgsqlConnection, sql As String, values As IList, timeout As Integer) As NpgsqlCommand
             Dim db As String = Nothing
-            Dim text = Translate(sql, db)
+            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
-            If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW)\b", Opt) Then Record(conn, Declared(Tokens(sql)))
+            If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW)\b", Opt) Then
+                Record(conn, Declared(Tokens(sql)))
+                SyncLock datetimes
+                    datetimes.Remove(conn.Host & ":" & conn.Port & "/" & conn.Database)
+                End SyncLock
+            End If
             Columns(conn, True)
             If text.Trim(" "c, ";"c, ControlChars.Cr, ControlChars.Lf, ControlChars.Tab) = "" Then text = "SELECT NULL WHERE FALSE"
             Dim cmd As New NpgsqlCommand(text, conn)
@@ -120,7 +126,8 @@ Namespace SqlServerStandIn
         End Function
 
         ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
-        Public Shared Function Translate(sql As String, ByRef useDb As String) As String
+        ' dates (see Dates) lets '' and a time alone meet a datetime column as in SQL Server (see Dated).
+        Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing) As String
             Dim lits As New List(Of String), sb As New StringBuilder(), n = 0, i = 0
             ' string literals are set aside, [names] made PostgreSQL's, comments dropped
             Do While i < sql.Length
@@ -157,6 +164,32 @@ Namespace SqlServerStandIn
                 End If
             Loop
             Dim s = Regex.Replace(sb.ToString(), "\bN(?=\x01)", "", Opt)
+            ' x AS 'name' names a column as x AS [name] does; a bare LIMIT is a column (T-SQL has no such word)
+            s = Regex.Replace(s, "\bAS\s+\x01(\d+)\x02", Function(m)
+                                                             Dim a = lits(CInt(m.Groups(1).Value))
+                                                             Return If(a(0) = "'"c, "AS " & Ident(a.Substring(1, a.Length - 2).Replace("''", "'")), m.Value)
+                                                         End Function, Opt)
+            s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
+            ' name = x in a select list -> x AS name
+            Dim eqs = Regex.Matches(s, "(?<=[\s,])(""[^""]*""|\w+)\s*=(?![=<>])", Opt)
+            For k = eqs.Count - 1 To 0 Step -1
+                Dim m = eqs(k), e = m.Index + m.Length, depth = 0, kw = ""
+                For Each t As Match In Regex.Matches(s.Substring(0, m.Index), "[()]|\b(SELECT|SET|WHERE|ON|AND|OR|WHEN|HAVING|FROM|JOIN|VALUES|IF|WHILE|UPDATE|DECLARE)\b", RegexOptions.IgnoreCase Or RegexOptions.RightToLeft)
+                    depth += If(t.Value = ")", 1, If(t.Value = "(", -1, 0))
+                    kw = If(depth < 0 OrElse (depth = 0 AndAlso t.Value.Length > 1), t.Value, "")
+                    If kw <> "" Then Exit For
+                Next
+                If Not kw.Equals("SELECT", StringComparison.OrdinalIgnoreCase) Then Continue For
+                depth = 0
+                For Each t As Match In Regex.Matches(s.Substring(e), "[(),;]|\b(FROM|INTO|WHERE|UNION|EXCEPT|INTERSECT|ORDER|GROUP)\b|$", RegexOptions.IgnoreCase)
+                    If t.Value = "(" Then depth += 1
+                    If t.Value = ")" Then depth -= 1
+                    If depth < 0 OrElse (depth = 0 AndAlso t.Value <> "(" AndAlso t.Value <> ")") Then
+                        s = s.Substring(0, m.Index) & s.Substring(e, t.Index).Trim() & " AS " & m.Groups(1).Value & " " & s.Substring(e + t.Index)
+                        Exit For
+                    End If
+                Next
+            Next
             s = Regex.Replace(s, "@@(\w+)", Function(m) "tsql_" & m.Groups(1).Value.ToLowerInvariant() & "()")
             s = Regex.Replace(s, "(^|;)\s*SET\s+(ANSI_\w+|QUOTED_IDENTIFIER|NOCOUNT|ARITHABORT|XACT_ABORT|CONCAT_NULL_YIELDS_NULL|NUMERIC_ROUNDABORT|IDENTITY_INSERT\s+\S+)\s+(ON|OFF)\b\s*;?", "$1", Opt)
             Dim use = Regex.Match(s, "^\s*USE\s+([^\s;]+)\s*;?", RegexOptions.IgnoreCase)
@@ -220,7 +253,61 @@ Namespace SqlServerStandIn
                    Regex.IsMatch(before, "(\b(ON|FOR|AFTER|BEFORE|OF|OR|INSTEAD|GRANT|REVOKE)|[,(;])\s*$", RegexOptions.IgnoreCase) Then Continue For
                 s = before & "; " & s.Substring(ms(k).Index)
             Next
+            If dates IsNot Nothing Then Dated(s, lits, dates)
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
+        End Function
+
+        ' SQL Server reads '' as 1900-01-01 and a time alone as that time on 1900-01-01 where it meets a datetime;
+        ' PostgreSQL takes neither. Such a literal (of lits, set aside in s) becomes that whole datetime in
+        ' col = '...' (<>, <, >, <=, >= too) and as the value of col in INSERT INTO t [(cols)] VALUES (...) or
+        ' SELECT ..., where col is a datetime column of a table that s names.
+        Private Shared Sub Dated(s As String, lits As List(Of String), dates As Dictionary(Of String, List(Of String)))
+            Dim fix = Sub(v As String)
+                          Dim m = Regex.Match(v, "^\s*\x01(\d+)\x02\s*$")
+                          If Not m.Success Then Return
+                          Dim k = CInt(m.Groups(1).Value), t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
+                          If t.Success Then lits(k) = ("'1900-01-01 " & t.Groups(1).Value.Trim()).Trim() & "'"
+                      End Sub
+            Dim cols As New HashSet(Of String), c As List(Of String) = Nothing
+            For Each w As Match In Regex.Matches(s, "\w+")
+                If dates.TryGetValue(w.Value.ToLowerInvariant(), c) Then cols.UnionWith(c)
+            Next
+            For Each m As Match In Regex.Matches(s, "(\w+)""?\s*(=|<>|!=|<=|>=|<|>)\s*(\x01\d+\x02)")
+                If cols.Contains(m.Groups(1).Value.ToLowerInvariant()) Then fix(m.Groups(3).Value)
+            Next
+            For Each m As Match In Regex.Matches(s, "\bINSERT\s+INTO\s+([\w""]+\.)*""?(\w+)""?\s*(\(([^()]*)\))?\s*(VALUES\s*\(|SELECT\b)", Opt)
+                If Not dates.TryGetValue(m.Groups(2).Value.ToLowerInvariant(), c) Then Continue For
+                Dim e As Integer, vals = Args(s, m.Index + m.Length, e)
+                Dim names = If(m.Groups(3).Success, New List(Of String)(m.Groups(4).Value.Split(","c)).ConvertAll(Function(x) x.Trim().Trim(""""c).ToLowerInvariant()), c)
+                For i = 0 To Math.Min(names.Count, vals.Count) - 1
+                    If names(i) <> "" AndAlso c.Contains(names(i)) Then fix(vals(i))
+                Next
+            Next
+        End Sub
+
+        ' table -> its columns in order, a datetime column by name and any other as "" (for Dated), read from
+        ' the catalog views of tsql.sql when first needed, again after a CREATE or ALTER TABLE
+        Private Shared ReadOnly datetimes As New Dictionary(Of String, Dictionary(Of String, List(Of String)))
+        Private Shared Function Dates(conn As NpgsqlConnection) As Dictionary(Of String, List(Of String))
+            Dim key = conn.Host & ":" & conn.Port & "/" & conn.Database, d As Dictionary(Of String, List(Of String)) = Nothing
+            SyncLock datetimes
+                If datetimes.TryGetValue(key, d) Then Return d
+            End SyncLock
+            d = New Dictionary(Of String, List(Of String))
+            Try
+                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE c.xtype WHEN 61 THEN lower(c.name)::text ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
+                    Do While r.Read()
+                        If Not d.ContainsKey(r.GetString(0)) Then d(r.GetString(0)) = New List(Of String)
+                        d(r.GetString(0)).Add(r.GetString(1))
+                    Loop
+                End Using
+            Catch ex As PostgresException
+                Return d
+            End Try
+            SyncLock datetimes
+                datetimes(key) = d
+            End SyncLock
+            Return d
         End Function
 
         ' Result column names. PostgreSQL gives them in lower case, SQL Server as the statement spells them
@@ -281,7 +368,7 @@ Namespace SqlServerStandIn
         Private Shared Sub Record(conn As NpgsqlConnection, cols As List(Of String()))
             Dim seen As New Dictionary(Of String, String())
             For Each c In cols
-                seen(c(0).ToLowerInvariant() & ControlChars.Tab & c(1).ToLowerInvariant()) = {c(0).ToLowerInvariant(), c(1).ToLowerInvariant(), c(1)}
+                seen(c(0).ToLowerInvariant() & ControlChars.Tab & c(1).ToLowerInvariant()) = {c(0).ToLowerInvariant(), c(1).ToLowerInvariant(), If(c(1) = "", c(0), c(1))}
             Next
             If seen.Count = 0 Then Return
             Dim d = Columns(conn, True), v As New List(Of String())(seen.Values)
@@ -298,7 +385,8 @@ Namespace SqlServerStandIn
             End Try
         End Sub
 
-        ' {table, column} of the columns that a CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW in t names
+        ' {table, column} of the columns that a CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW in t names,
+        ' and {table, ""} for the spelling of the table itself (sysobjects gives it)
         Private Shared Function Declared(t As List(Of String)) As List(Of String())
             Dim r As New List(Of String())
             For k = 0 To t.Count - 4
@@ -318,6 +406,7 @@ Namespace SqlServerStandIn
                 For Each c In cols
                     If c IsNot Nothing AndAlso c <> "*" Then r.Add({table, c})
                 Next
+                If cols.Count > 0 Then r.Add({table, ""})
             Next
             Return r
         End Function
@@ -341,6 +430,8 @@ Namespace SqlServerStandIn
         ' the name a select-list item gives its column: its last name (alias or column), or * for all of a table's
         Private Shared Function Output(item As List(Of String)) As String
             If item.Count = 0 Then Return Nothing
+            If item.Count > 2 AndAlso item(1) = "=" Then Return Name(item(0))
+            If item.Count > 2 AndAlso item(item.Count - 1)(0) = "'"c AndAlso item(item.Count - 2).Equals("AS", StringComparison.OrdinalIgnoreCase) Then Return item(item.Count - 1).Substring(1, item(item.Count - 1).Length - 2).Replace("''", "'")
             Return If(item(item.Count - 1) = "*", "*", Name(item(item.Count - 1)))
         End Function
 

@@ -68,11 +68,28 @@ CREATE OR REPLACE FUNCTION tsql_floattodate(double precision) RETURNS timestamp 
 SELECT tsql_once('CREATE CAST (timestamp AS double precision) WITH FUNCTION tsql_datetofloat(timestamp)');
 SELECT tsql_once('CREATE CAST (double precision AS timestamp) WITH FUNCTION tsql_floattodate(double precision)');
 
+-- a string as a datetime, read as SQL Server reads it: '' is 1900-01-01 and a time alone is that time on
+-- 1900-01-01 (PostgreSQL takes neither). A datetime compares with a string (CONVERT(varchar, GETDATE(), 101))
+-- as with that datetime; a difference of datetimes (an interval here, a datetime from 1900-01-01 there)
+-- compares with a number of days.
+CREATE OR REPLACE FUNCTION tsql_datetime(s text) RETURNS timestamp LANGUAGE sql STABLE AS $$
+  SELECT CASE WHEN trim(s) = '' THEN timestamp '1900-01-01'
+    WHEN s ~ '^\s*\d{1,2}:\d{2}' THEN timestamp '1900-01-01' + s::time ELSE s::timestamp END $$;
+CREATE OR REPLACE FUNCTION tsql_datege(timestamp, text) RETURNS boolean LANGUAGE sql STABLE AS 'SELECT $1 >= tsql_datetime($2)';
+CREATE OR REPLACE FUNCTION tsql_datelt(timestamp, text) RETURNS boolean LANGUAGE sql STABLE AS 'SELECT $1 < tsql_datetime($2)';
+CREATE OR REPLACE FUNCTION tsql_daysle(interval, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 <= $2 * interval ''1 day''';
+CREATE OR REPLACE FUNCTION tsql_daysgt(interval, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1 > $2 * interval ''1 day''';
+SELECT tsql_once('CREATE OPERATOR dbo.>= (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = tsql_datege)');
+SELECT tsql_once('CREATE OPERATOR dbo.< (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = tsql_datelt)');
+SELECT tsql_once('CREATE OPERATOR dbo.<= (LEFTARG = interval, RIGHTARG = integer, FUNCTION = tsql_daysle)');
+SELECT tsql_once('CREATE OPERATOR dbo.> (LEFTARG = interval, RIGHTARG = integer, FUNCTION = tsql_daysgt)');
+
 -- functions
 CREATE OR REPLACE FUNCTION getdate() RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT localtimestamp(3)';
 CREATE OR REPLACE FUNCTION isnull(anycompatible, anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2)';
 CREATE OR REPLACE FUNCTION isnull(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2 <> 0)';
 CREATE OR REPLACE FUNCTION isnull(boolean, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2::boolean)';
+CREATE OR REPLACE FUNCTION isnull(timestamp, text) RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT coalesce($1, tsql_datetime($2))';
 CREATE OR REPLACE FUNCTION len(text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim($1))';
 CREATE OR REPLACE FUNCTION round(double precision, integer) RETURNS double precision LANGUAGE sql IMMUTABLE AS 'SELECT round($1::numeric, $2)::double precision';
 CREATE OR REPLACE FUNCTION year(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(year FROM $1)::integer';
@@ -130,8 +147,9 @@ CREATE OR REPLACE FUNCTION tsql_style(d timestamp, style integer) RETURNS text L
     ELSE to_char(d, 'Mon ') || lpad(extract(day FROM d)::text, 2) || to_char(d, ' YYYY ')
       || lpad(to_char(d, 'FMHH12:MI'), 5) || to_char(d, 'AM') END $$;
 
--- the spelling that CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW gave each column (PostgreSQL keeps
--- names in lower case): SqlServer.vb writes it, and names result columns as SQL Server would by it
+-- the spelling that CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW gave each column, and under col '' the
+-- table (PostgreSQL keeps names in lower case): SqlServer.vb writes it, and names result columns as SQL
+-- Server would by it
 CREATE TABLE IF NOT EXISTS sys.tsql_columns (tbl text, col text, spelling text NOT NULL, PRIMARY KEY (tbl, col));
 GRANT USAGE ON SCHEMA sys TO PUBLIC;
 GRANT SELECT, INSERT, UPDATE ON sys.tsql_columns TO PUBLIC;
@@ -155,3 +173,29 @@ CREATE OR REPLACE FUNCTION is_srvrolemember(role text, login text DEFAULT curren
   FROM pg_roles r WHERE lower(r.rolname) = lower(login) $$;
 CREATE OR REPLACE VIEW sys.databases AS
   SELECT datname::citext AS name, oid::integer AS database_id FROM pg_database WHERE NOT datistemplate;
+
+-- the catalogs the program reads: its tables and views (sysobjects, xtype U or V), their columns in order
+-- (syscolumns, xtype the type's id in sys.types, which names the types of the program's tables) and the
+-- columns of each primary key (sysindexkeys, as indid 1: the clustered index SQL Server gives a primary key).
+-- object_id(name) finds a table's id; dbo.sysobjects and dbo.syscolumns answer the names without sys.
+CREATE OR REPLACE VIEW sys.types AS
+  SELECT name::sysname AS name, id::smallint AS system_type_id, pg::name AS tsql_pgtype
+  FROM (VALUES ('bit', 104, 'bool'), ('int', 56, 'int4'), ('bigint', 127, 'int8'), ('float', 62, 'float8'),
+    ('datetime', 61, 'datetime'), ('image', 34, 'image'), ('nvarchar', 231, 'citext')) v(name, id, pg);
+CREATE OR REPLACE VIEW sys.sysobjects AS
+  SELECT coalesce(s.spelling, c.relname)::sysname AS name, c.oid::integer AS id, (CASE c.relkind WHEN 'v' THEN 'V' ELSE 'U' END)::citext AS xtype
+  FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace LEFT JOIN sys.tsql_columns s ON s.tbl = c.relname AND s.col = ''
+  WHERE c.relkind IN ('r', 'p', 'v') AND n.nspname IN ('dbo', 'public');
+CREATE OR REPLACE VIEW sys.syscolumns AS
+  SELECT coalesce(s.spelling, a.attname)::sysname AS name, o.id, a.attnum AS colid, t.system_type_id AS xtype
+  FROM sys.sysobjects o JOIN pg_attribute a ON a.attrelid = o.id::oid AND a.attnum > 0 AND NOT a.attisdropped
+  JOIN pg_type y ON y.oid = a.atttypid LEFT JOIN sys.types t ON t.tsql_pgtype = y.typname
+  LEFT JOIN sys.tsql_columns s ON s.tbl = lower(o.name) AND s.col = a.attname;
+CREATE OR REPLACE VIEW sys.sysindexkeys AS
+  SELECT i.indrelid::integer AS id, 1::smallint AS indid, k.colid::smallint AS colid, k.keyno::smallint AS keyno
+  FROM pg_index i JOIN sys.sysobjects o ON o.id = i.indrelid::integer, unnest(i.indkey) WITH ORDINALITY k(colid, keyno)
+  WHERE i.indisprimary;
+CREATE OR REPLACE FUNCTION object_id(name text) RETURNS integer LANGUAGE sql STABLE AS 'SELECT to_regclass(name)::oid::integer';
+CREATE OR REPLACE VIEW dbo.sysobjects AS SELECT * FROM sys.sysobjects;
+CREATE OR REPLACE VIEW dbo.syscolumns AS SELECT * FROM sys.syscolumns;
+GRANT SELECT ON sys.types, sys.sysobjects, sys.syscolumns, sys.sysindexkeys TO PUBLIC;

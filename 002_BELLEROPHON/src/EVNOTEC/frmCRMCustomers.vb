@@ -223,6 +223,7 @@ Partial Public Class frmCRMCustomers
         myTab = New TabPage
         With myForm
             .myDad = myDad
+            .myCustScreen = Me
             .view = "cust"
             .userID = userID
             ' A form must stop being top-level before it can sit inside a TabPage. Otherwise
@@ -265,6 +266,7 @@ Partial Public Class frmCRMCustomers
         myTab = New TabPage
         With myForm
             .myDad = myDad
+            .myMum = Me
             .custID = custID
             .TopLevel = False
             .Visible = True
@@ -303,6 +305,8 @@ Partial Public Class frmCRMCustomers
         rst.Close()
         With myForm
             .myDad = myDad
+            .myCustFrm = Me
+            .assignType = "customer"
             .custID = custID
             .roleID = sysID
             .roleName = role

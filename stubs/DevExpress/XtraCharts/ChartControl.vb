@@ -267,6 +267,11 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class Diagram
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     Public Class XYDiagram

@@ -48,6 +48,7 @@ Namespace DevExpress.XtraEditors
             AddHandler Inner.TextChanged, Sub(s, e) InnerTextChanged()
             Size = New Size(100, 20)
             SetStyle(ControlStyles.Selectable, False)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             If given IsNot Nothing Then ApplyProperties()
         End Sub
 
@@ -85,6 +86,12 @@ Namespace DevExpress.XtraEditors
         ' Stores a new value: asks EditValueChanging, shows it (when show is set) and raises EditValueChanged.
         Friend Function SetEditValue(value As Object, show As Boolean) As Boolean
             If Object.Equals(mValue, value) Then
+                If show Then ShowValue()
+                Return True
+            End If
+            ' While the designer initialises the settings, the value is taken without events.
+            If mProps.Initializing Then
+                mValue = value
                 If show Then ShowValue()
                 Return True
             End If
@@ -143,7 +150,7 @@ Namespace DevExpress.XtraEditors
         Friend Overridable Sub ApplyProperties()
             Dim a = mProps.Appearance
             If a.Options.UseFont AndAlso a.FontIfSet IsNot Nothing Then Font = a.FontIfSet
-            If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then Inner.BackColor = a.BackColor Else If Not mBack.IsEmpty Then Inner.BackColor = mBack
+            If a.Options.UseBackColor AndAlso Not a.BackColor.IsEmpty Then SetInnerBack(a.BackColor) Else If Not mBack.IsEmpty Then SetInnerBack(mBack)
             If a.Options.UseForeColor AndAlso Not a.ForeColor.IsEmpty Then Inner.ForeColor = a.ForeColor Else If Not mFore.IsEmpty Then Inner.ForeColor = mFore
         End Sub
 
@@ -152,9 +159,13 @@ Namespace DevExpress.XtraEditors
                 Return If(mBack.IsEmpty, MyBase.BackColor, mBack)
             End Get
             Set(value As Color)
-                mBack = value : MyBase.BackColor = value : Inner.BackColor = value
+                mBack = value : MyBase.BackColor = value : SetInnerBack(value)
             End Set
         End Property
+        ' A text box can't be transparent: it keeps its own colour and the editor shows the parent's.
+        Private Sub SetInnerBack(c As Color)
+            If c.A = 255 OrElse Not TypeOf Inner Is TextBoxBase Then Inner.BackColor = c
+        End Sub
         Friend ReadOnly Property BackColorSet As Boolean
             Get
                 Return Not mBack.IsEmpty

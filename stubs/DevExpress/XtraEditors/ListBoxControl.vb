@@ -34,6 +34,32 @@ Namespace DevExpress.XtraEditors
             Return FilterItemOnProperty(MyBase.Items(index), ValueMember)
         End Function
 
+        ' An index past the last item selects no further than the last one (none in an empty list):
+        ' the list does not throw for it.
+        Public Overrides Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(value As Integer)
+                MyBase.SelectedIndex = Math.Min(value, MyBase.Items.Count - 1)
+            End Set
+        End Property
+
+        ' The selected item's value: its ValueMember field, or the item itself where none is set.
+        ' Setting it selects the first item with that value, or none.
+        Public Shadows Property SelectedValue As Object
+            Get
+                Return GetItemValue(SelectedIndex)
+            End Get
+            Set(value As Object)
+                Dim i = 0
+                Do While i < MyBase.Items.Count AndAlso Not Object.Equals(GetItemValue(i), value)
+                    i += 1
+                Loop
+                SelectedIndex = If(i < MyBase.Items.Count, i, -1)
+            End Set
+        End Property
+
         Public Property SortOrder As SortOrder
             Get
                 Return If(Sorted, SortOrder.Ascending, SortOrder.None)

@@ -55,7 +55,7 @@ GO
 CREATE TABLE [dbo].[agTaskAssign] (
   [sysTaskAssign] int NULL, [assignDate] datetime NULL, [completionDate] datetime NULL, [ICAMPAIGNID] int NULL,
   [iChildTask] int NULL, [iCustID] int NULL, [iEscalationID] int NULL, [iORDID] int NULL, [iParentTask] int NULL,
-  [iPOID] int NULL, [ipriority] int NULL, [SEMAILSENT] nvarchar(255) NULL, [sNotes] nvarchar(max) NULL,
+  [iPOID] int NULL, [ipriority] int NULL, [iProdID] int NULL, [SEMAILSENT] nvarchar(255) NULL, [sNotes] nvarchar(max) NULL,
   [sStatus] nvarchar(255) NULL, [sysStaffID] int NULL, [sysTaskAdmin] int NULL, [taskOnTime] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[agTaskChild] (

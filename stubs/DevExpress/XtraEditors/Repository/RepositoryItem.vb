@@ -105,6 +105,11 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent MouseDown(sender, e)
         End Sub
 
+        Friend ReadOnly Property Initializing As Boolean
+            Get
+                Return mInit > 0
+            End Get
+        End Property
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInit += 1
         End Sub
