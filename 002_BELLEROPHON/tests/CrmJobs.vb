@@ -1,23 +1,171 @@
-' Jobs of the CRM trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it.
+' Jobs of the CRM trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it: the
+' C.R.M group's CRM Customers (with the buttons of its customer screen) and Campaigns.
 <Collection("CRM")>
 Public Class CrmJobs
     Private ReadOnly s As CrmSession
+    Private Shared seeded As frmBellerophon
 
+    ' The lookups a customer needs beyond the edition's own data, as System Options would enter them.
     Public Sub New(ByVal s As CrmSession)
         Me.s = s
+        If seeded Is s.Main Then Return
+        seeded = s.Main
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?), (?, ?, ?)", 1, "EU", "End User", 2, "TR", "Trade")
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME) VALUES (?, ?)", 1, "Shop")
+        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 1, "30D", "30 days")
+        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 1, "AB")
+        Sql("INSERT INTO s3ORDERTYPELEVEL2 (SYSID, lDESC) VALUES (?, ?)", 1, "Kitchens")
+        Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 1, "Account Manager", "Customer")
+        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours) VALUES (?, ?, ?, ?, ?, ?)",
+            1, "Call back", "Customer", False, "3", 24)
     End Sub
 
-    <Fact>
-    Public Sub CrmCustomersOpensItsTab()
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' Opens a combo's list as a user does (some lists are filled then).
+    Private Shared Sub DropDown(ByVal c As ComboBox)
+        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' Opens CRM Customers afresh (the program keeps one such tab) and adds a customer as a user
+    ' does: New, fill in every box (the country stays at New's "UK"), Save New, Yes.
+    Private Function NewCustomer(ByVal name As String, ByVal type As String, Optional ByVal accountNo As String = "") As frmCusts
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "CRM Customers").ToList()
+            p.Dispose()
+        Next
         Dim page = s.Open("C.R.M", "CRM Customers")
         Assert.Equal("CRM Customers", page.Text)
-        Assert.Empty(s.Boxes.Said)
+        Dim f = Session.Find(Of frmCusts)(page)
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtAccNo.Text = accountNo
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle}
+            c.SelectedIndex = 0
+        Next
+        f.cboxCustType.SelectedItem = type
+        s.Boxes.Run(Sub() f.btnSave.PerformClick())
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CrmCustomersSavesANewCustomerAndFindsItByName()
+        Dim n = s.Boxes.Said.Count
+        Dim f = NewCustomer("Acme Ltd", "End User")
+        Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
+        Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
+        Assert.Equal("UK", CStr(Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
+        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
+        f.txtFind.Text = "Acme"
+        s.Boxes.Run(Sub() f.btnFind.PerformClick())
+        Assert.Equal("Acme Ltd", f.lviewCustNames.Items.Cast(Of ListViewItem)().Single().SubItems(2).Text)
+    End Sub
+
+    ' Save New refuses an account number that another customer already has.
+    <Fact>
+    Public Sub SaveNewRefusesAnAccountNumberInUse()
+        NewCustomer("First Co", "Trade", "ACC1")
+        Dim n = s.Boxes.Said.Count
+        NewCustomer("Second Co", "Trade", "ACC1")
+        Assert.Equal({"The Account No you have entered already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(0, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
+    End Sub
+
+    ' The discounts page is shut for End User customers and open for the others.
+    <Fact>
+    Public Sub CustomerDiscountsAreForTradeCustomersOnly()
+        Dim f = NewCustomer("Home Owner", "End User")
+        f.tcCustomers.SelectedTab = f.tpCustDisc
+        Assert.False(f.pDisc.Enabled)
+        f = NewCustomer("Builder Ltd", "Trade")
+        f.tcCustomers.SelectedTab = f.tpCustDisc
+        Assert.True(f.pDisc.Enabled)
+        f.txtDisc.Text = "10"
+        f.chkboxOrderType.Checked = True
+        DropDown(f.cboxOrdType)
+        f.cboxOrdType.SelectedIndex = 0
+        s.Boxes.Run(Sub() f.btnAddDisc.PerformClick())
+        Assert.Equal(1, f.lviewDiscounts.Items.Count)
+        Assert.Equal(10.0, CDbl(Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
     End Sub
 
     <Fact>
-    Public Sub CampaignsOpensItsTab()
-        Dim page = s.Open("C.R.M", "Campaigns")
-        Assert.Equal("CRM Campaigns", page.Text)
-        Assert.Empty(s.Boxes.Said)
+    Public Sub AssignRoleListsTheRoleOnTheCustomer()
+        Dim f = NewCustomer("Role Co", "Trade")
+        s.Boxes.Run(Sub() f.btnReassignRole.PerformClick())
+        Assert.Equal("Roles", f.tcCustomers.SelectedTab.Text)
+        Dim r = Session.Find(Of frmCustRole)(f.tcCustomers.SelectedTab)
+        r.lsbRoleName.SelectedItem = "Account Manager"
+        r.cmbRoleStaff.Text = "System Administrator"
+        r.cmbRoleEscStaff.Text = "System Administrator"
+        s.Boxes.Run(Sub() r.btnAssignRole.PerformClick())
+        Assert.StartsWith("The role ACCOUNT MANAGER", r.LabelControl4.Text)
+        f.tcCustomers.SelectedTab = f.tpCustDetails
+        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        Assert.Equal("Account Manager", f.GridView1.GetDataRow(0)(1))
+    End Sub
+
+    ' A task given to the customer's role is written, with its alert on the customer's Calender.
+    <Fact>
+    Public Sub AssignTaskWritesTheTaskAndItsAlert()
+        Dim f = NewCustomer("Task Co", "Trade")
+        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9001, CInt(f.lblSYSID.Text), 1, 1, 1)
+        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Assert.EndsWith("Do you want to assign the task to the customer role ACCOUNT MANAGER?", s.Boxes.Said.Last())
+        Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
+        a.ComboBoxEdit1.SelectedItem = "Customer"
+        a.ListBoxControl5.SelectedItem = "Call back"
+        a.cbAssignee.Text = "System Administrator"
+        a.cbEsc.Text = "System Administrator"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() a.Button2.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("You have assigned the task CALL BACK to SYSTEM ADMINISTRATOR for customer TASK CO", a.TextEdit2.Text)
+        Assert.Equal("Open", Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
+
+        f.tcCustomers.SelectedTab = f.tpCustDetails
+        s.Boxes.Run(Sub() f.btnCalender.PerformClick())
+        Dim c = Session.Find(Of frmViewAlerts)(f.tcCustomers.SelectedTab)
+        Assert.Equal("Call back" & vbCrLf & "Task Co", c.SchedulerStorage1.Appointments.Items.Single().Subject)
+    End Sub
+
+    ' View Tasks lists the customer's open task; Yes (done) on it closes it and its alert.
+    <Fact>
+    Public Sub ViewTasksListsAndClosesTheCustomersTask()
+        Dim f = NewCustomer("Done Co", "Trade")
+        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?)",
+            9101, 1, 1, CInt(f.lblSYSID.Text), 1, "Open")
+        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
+            9102, 9101, 1, "Call back", "Open", 0)
+        s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
+        Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
+        Assert.Equal(1, v.GridView1.RowCount)
+        v.GridView1.FocusedRowHandle = 0
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
+        Assert.Equal("Call back", v.txtTaskName.Text)
+        s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
+        Assert.Equal("There are no tasks linked to this task.", s.Boxes.Said.Last())
+        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", 9101).Fields("sStatus").Value)
+        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", 9101).Fields("Status").Value)
+        Assert.Equal(0, v.GridView1.RowCount)
+    End Sub
+
+    ' Campaigns is a beta screen: the program opens it only for three server names of its own.
+    <Fact>
+    Public Sub CampaignsIsRefusedAsABetaScreen()
+        Dim n = s.Boxes.Said.Count
+        s.Open("C.R.M", "Campaigns")
+        Assert.Equal({"Beta: Access Denied."}, s.Boxes.Said.Skip(n))
+        Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "CRM Campaigns")
     End Sub
 End Class

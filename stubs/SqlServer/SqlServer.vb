@@ -249,7 +249,7 @@ Namespace SqlServerStandIn
             ms = Regex.Matches(s, "\b(INSERT|UPDATE|DELETE)\b", Opt)
             For k = ms.Count - 1 To 0 Step -1
                 Dim before = s.Substring(0, ms(k).Index)
-                If before.Split("("c).Length <> before.Split(")"c).Length OrElse before.Trim() = "" OrElse
+                If before.Split("("c).Length <> before.Split(")"c).Length OrElse before.Trim() = "" OrElse before.Split(""""c).Length Mod 2 = 0 OrElse
                    Regex.IsMatch(before, "(\b(ON|FOR|AFTER|BEFORE|OF|OR|INSTEAD|GRANT|REVOKE)|[,(;])\s*$", RegexOptions.IgnoreCase) Then Continue For
                 s = before & "; " & s.Substring(ms(k).Index)
             Next
@@ -260,32 +260,40 @@ Namespace SqlServerStandIn
         ' SQL Server reads '' as 1900-01-01 and a time alone as that time on 1900-01-01 where it meets a datetime;
         ' PostgreSQL takes neither. Such a literal (of lits, set aside in s) becomes that whole datetime in
         ' col = '...' (<>, <, >, <=, >= too) and as the value of col in INSERT INTO t [(cols)] VALUES (...) or
-        ' SELECT ..., where col is a datetime column of a table that s names.
+        ' SELECT ..., where col is a datetime column of a table that s names; '' meeting a whole-number column
+        ' (listed as #col) is 0 there.
         Private Shared Sub Dated(s As String, lits As List(Of String), dates As Dictionary(Of String, List(Of String)))
-            Dim fix = Sub(v As String)
+            Dim fix = Sub(v As String, whole As Boolean)
                           Dim m = Regex.Match(v, "^\s*\x01(\d+)\x02\s*$")
                           If Not m.Success Then Return
                           Dim k = CInt(m.Groups(1).Value), t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
-                          If t.Success Then lits(k) = ("'1900-01-01 " & t.Groups(1).Value.Trim()).Trim() & "'"
+                          If whole Then
+                              If lits(k) = "''" Then lits(k) = "0"
+                          ElseIf t.Success Then
+                              lits(k) = ("'1900-01-01 " & t.Groups(1).Value.Trim()).Trim() & "'"
+                          End If
                       End Sub
             Dim cols As New HashSet(Of String), c As List(Of String) = Nothing
             For Each w As Match In Regex.Matches(s, "\w+")
                 If dates.TryGetValue(w.Value.ToLowerInvariant(), c) Then cols.UnionWith(c)
             Next
             For Each m As Match In Regex.Matches(s, "(\w+)""?\s*(=|<>|!=|<=|>=|<|>)\s*(\x01\d+\x02)")
-                If cols.Contains(m.Groups(1).Value.ToLowerInvariant()) Then fix(m.Groups(3).Value)
+                Dim col = m.Groups(1).Value.ToLowerInvariant()
+                If cols.Contains(col) OrElse cols.Contains("#" & col) Then fix(m.Groups(3).Value, cols.Contains("#" & col))
             Next
             For Each m As Match In Regex.Matches(s, "\bINSERT\s+INTO\s+([\w""]+\.)*""?(\w+)""?\s*(\(([^()]*)\))?\s*(VALUES\s*\(|SELECT\b)", Opt)
                 If Not dates.TryGetValue(m.Groups(2).Value.ToLowerInvariant(), c) Then Continue For
                 Dim e As Integer, vals = Args(s, m.Index + m.Length, e)
                 Dim names = If(m.Groups(3).Success, New List(Of String)(m.Groups(4).Value.Split(","c)).ConvertAll(Function(x) x.Trim().Trim(""""c).ToLowerInvariant()), c)
                 For i = 0 To Math.Min(names.Count, vals.Count) - 1
-                    If names(i) <> "" AndAlso c.Contains(names(i)) Then fix(vals(i))
+                    Dim col = names(i).TrimStart("#"c)
+                    If col <> "" AndAlso (c.Contains(col) OrElse c.Contains("#" & col)) Then fix(vals(i), c.Contains("#" & col))
                 Next
             Next
         End Sub
 
-        ' table -> its columns in order, a datetime column by name and any other as "" (for Dated), read from
+        ' table -> its columns in order, a datetime column by name, a whole-number one as #name and any other as
+        ' "" (for Dated), read from
         ' the catalog views of tsql.sql when first needed, again after a CREATE or ALTER TABLE
         Private Shared ReadOnly datetimes As New Dictionary(Of String, Dictionary(Of String, List(Of String)))
         Private Shared Function Dates(conn As NpgsqlConnection) As Dictionary(Of String, List(Of String))
@@ -295,7 +303,7 @@ Namespace SqlServerStandIn
             End SyncLock
             d = New Dictionary(Of String, List(Of String))
             Try
-                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE c.xtype WHEN 61 THEN lower(c.name)::text ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
+                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE WHEN c.xtype = 61 THEN lower(c.name)::text WHEN c.xtype IN (48, 52, 56, 127) THEN '#' || lower(c.name) ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
                     Do While r.Read()
                         If Not d.ContainsKey(r.GetString(0)) Then d(r.GetString(0)) = New List(Of String)
                         d(r.GetString(0)).Add(r.GetString(1))

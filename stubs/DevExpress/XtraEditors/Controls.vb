@@ -416,6 +416,13 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+
+        ' A form that is not top-level loads as soon as it is made visible, before it has a parent
+        ' (Mono would wait for the parent).
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            MyBase.SetVisibleCore(value)
+            If value AndAlso Not TopLevel AndAlso Parent Is Nothing AndAlso Not IsHandleCreated Then CreateControl()
+        End Sub
     End Class
 
     Public Class XtraUserControl

@@ -294,7 +294,8 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso TabControl IsNot Nothing Then TabControl.TabPages.Remove(Me)
+            ' A page disposed with its tab control goes without changing the selection.
+            If disposing AndAlso TabControl IsNot Nothing AndAlso Not TabControl.Disposing Then TabControl.TabPages.Remove(Me)
             MyBase.Dispose(disposing)
         End Sub
     End Class

@@ -39,3 +39,9 @@ CREATE TABLE [dbo].[agHELPDESKUSERS] (
   [iSTAFFSYSID] int NULL, [iUSERID] int NULL, [sFORENAME] nvarchar(255) NULL, [sSTAFFID] nvarchar(255) NULL,
   [sSURNAME] nvarchar(255) NULL)
 GO
+CREATE TABLE [dbo].[agTaskAssign] (
+  [sysTaskAssign] int NULL, [assignDate] datetime NULL, [completionDate] datetime NULL, [ICAMPAIGNID] int NULL,
+  [iChildTask] int NULL, [iCustID] int NULL, [iEscalationID] int NULL, [iORDID] int NULL, [iParentTask] int NULL,
+  [iPOID] int NULL, [ipriority] int NULL, [iProdID] int NULL, [SEMAILSENT] nvarchar(255) NULL, [sNotes] nvarchar(max) NULL,
+  [sStatus] nvarchar(255) NULL, [sysStaffID] int NULL, [sysTaskAdmin] int NULL, [taskOnTime] nvarchar(255) NULL)
+GO
