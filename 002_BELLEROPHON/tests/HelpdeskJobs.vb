@@ -1,4 +1,7 @@
-' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it.
+Imports System.Reflection
+
+' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it:
+' the User Options, Reporting and Help Desk groups, the application menu and the main window's own.
 <Collection("Helpdesk")>
 Public Class HelpdeskJobs
     Private ReadOnly s As HelpdeskSession
@@ -7,9 +10,221 @@ Public Class HelpdeskJobs
         Me.s = s
     End Sub
 
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
+    Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
+            p.Dispose()
+        Next
+        Dim page = s.Open(group, item)
+        Assert.Equal(item, page.Text)
+        Return page
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    ' The trial shows User Options (less My CRM Alerts, My Shortcuts, Help Me), Reporting (less Show
+    ' Reports) and Help Desk with its Customers; the licence hides every other group.
     <Fact>
-    Public Sub MyCustomisationOpensItsTab()
+    Public Sub TrialShowsItsOwnGroupsAndItems()
+        Dim shown = Function(t As Type) s.Main.nbcMain.Controls.OfType(Of Control)().Where(Function(c) c.GetType() Is t AndAlso c.Visible).Select(Function(c) c.Text).ToList()
+        Assert.Equal({"User Options", "Reporting", "Help Desk"}, shown(GetType(Button)))
+        Dim items = {"User Options", "Reporting", "Help Desk"}.SelectMany(Function(g)
+                                                                              s.Boxes.Run(Sub() s.Main.nbcMain.Controls.OfType(Of Button)().Single(Function(b) b.Text = g).PerformClick())
+                                                                              Return shown(GetType(LinkLabel))
+                                                                          End Function)
+        Assert.Equal({"My Customisation", "My System Alerts", "My User Interaction", "Report Creation Tool", "Help Desk", "Customers"}, items)
+    End Sub
+
+    ' My Customisation shows the user's default printers and saves the skin picked for the menus.
+    <Fact>
+    Public Sub MyCustomisationSavesThePickedSkin()
+        Dim f = Session.Find(Of frmCustom)(OpenFresh("User Options", "My Customisation"))
+        Assert.Equal("No default set.", f.txtDefLBLPrint.Text)
+        f.cboxSysMainCol.SelectedItem = "Black"
+        Assert.Equal("Black", CStr(Sql("SELECT SKINNAME FROM s3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields("SKINNAME").Value))
+        Assert.Equal("SkinNav:Black", s.Main.nbcMain.PaintStyleName)
+    End Sub
+
+    ' My System Alerts lists the unread messages the system sent the user.
+    <Fact>
+    Public Sub MySystemAlertsListsTheSystemsMessages()
+        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            900001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False")
+        Dim f = Session.Find(Of frmSysAlerts)(OpenFresh("User Options", "My System Alerts"))
+        Assert.Equal(1, f.GridViewAlerts.RowCount)
+        Assert.Equal("Backup finished", CStr(f.GridViewAlerts.GetRowCellValue(0, "Message")))
+        Assert.Equal("System Alerts", CStr(f.GridViewAlerts.GetRowCellValue(0, "Msg From")).Trim())
+    End Sub
+
+    ' My User Interaction lists another user's message; clicking it shows it and marks it read.
+    <Fact>
+    Public Sub MyUserInteractionShowsAMessageAndMarksItRead()
+        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            900002, s.Main.UserId, s.Main.UserId, "Lunch at one?", Today.ToString("MM/dd/yyyy"), "01/01/1900 11:00:00", "False")
+        ' (the program keeps this tab for the session: once closed it does not open again)
+        Dim f = Session.Find(Of frmUserInteraction)(s.Open("User Options", "My User Interaction"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
+        Assert.Equal("Messages from other users (1)", f.lblTitle.Text)
+        Assert.Equal("System Administrator", CStr(f.grdMessages.Rows(0).Cells("From").Value))
+        s.Boxes.Run(Sub() Invoke(f.grdMessages, "OnCellClick", New DataGridViewCellEventArgs(0, 0)))
+        Assert.Equal("Lunch at one?", f.txtMessage.Text)
+        Assert.True(CBool(Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
+    End Sub
+
+    ' The Report Creation Tool offers the fields of agREPORTFIELDS to its formulas and totals.
+    <Fact>
+    Public Sub ReportCreationToolOffersTheReportFields()
+        Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sFRFIELD, sTABLE) VALUES (?, ?, ?)", 900003, "Job No", "agHELPDESKJOBS")
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim fields = DirectCast(f.lookupFormulaField.Properties.DataSource, DataTable)
+        Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
+    End Sub
+
+    ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
+    ' listed; with no mail server set up the program says the emails could not be sent.
+    <Fact>
+    Public Sub HelpDeskLogsANewJob()
+        Dim page = OpenFresh("Help Desk", "Help Desk")
+        Dim cs = Session.Find(Of frmCustServ)(page)
+        Dim jobs = Session.Find(Of frmCustServJobs)(page)
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        jobs.radiogroupRequest.SelectedIndex = 0
+        jobs.comboboxRequest.SelectedItem = "System Administrator"
+        jobs.comboboxAssigned.SelectedItem = "System Administrator"
+        jobs.comboboxPriority.SelectedItem = "HIGH"
+        jobs.txtJobDesc.Text = "Printer jammed"
+        jobs.memoNotes.Text = "Paper stuck in tray 2"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Assert.All(s.Boxes.Said.Skip(n), Sub(m) Assert.StartsWith("Error sending", m))
+        Dim rs = Sql("SELECT j.sDESC, j.sNOTES, j.iASSIGNEDTO, p.sPRIORITY, t.sSTATUS FROM agHELPDESKJOBS j JOIN agHELPDESKPRIORITY p ON p.SYSHELPDESKPRIORITY = j.iPRIORITY JOIN agHELPDESKSTATUS t ON t.SYSHELPDESKSTATUS = j.iSTATUS")
+        Assert.Equal({"Printer jammed", "Paper stuck in tray 2", "1", "HIGH", "OPEN"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal(1, jobs.gridviewJobs.RowCount)
+        Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
+    End Sub
+
+    ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
+    <Fact>
+    Public Sub HelpDeskPagesOpen()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        Dim n = s.Boxes.Said.Count
+        For Each i In {2, 3, 4, 0}
+            s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(i))
+            Assert.Same(cs.tbMain.TabPages(i), cs.tbMain.SelectedTabPage)
+        Next
+        Assert.IsType(Of frmCustServManagement)(cs.tbMain.TabPages(3).Controls(0))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Customers shows the first customer with its address and the number of customers.
+    <Fact>
+    Public Sub CustomersShowsTheFirstCustomer()
+        ' as Customers' own Save New writes them: every text box saved, blank ones as ''
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900004, 1, "Acme Ltd", "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
+        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
+                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(900005), 900004, "1 High St", "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Acme Ltd", f.txtCustName.Text)
+        Assert.Equal("1 High St", f.txtAdd1.Text)
+        Assert.Equal("Customer Records (1)", f.lblCustCount.Text)
+    End Sub
+
+    ' System Options opens as a tab with the trial's own items (the licence hides the others), and
+    ' each item opens its screen in a tab of the menu.
+    <Fact>
+    Public Sub SystemOptionsOpensEachOfItsScreens()
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Assert.Equal("System Options", s.Main.xtcMain.SelectedTabPage.Text)
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        Dim items = m.RibbonPage1.Groups.Cast(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup)().Where(Function(g) g.Visible).
+            SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)()).Select(Function(l) l.Item).
+            Where(Function(i) i.Visibility <> DevExpress.XtraBars.BarItemVisibility.Never).ToList()
+        Assert.Equal({"Staff/Users", "User/Group Security", "Currency Maint.", "Divisions/Customer Types", "Sales Outlets",
+                      "Company Information", "Lookup Maintenance", "System Keys"}, items.Select(Function(i) i.Caption))
+        Dim n = s.Boxes.Said.Count
+        Dim opened = items.Select(Function(i)
+                                      s.Boxes.Run(Sub() i.PerformClick())
+                                      Return m.xtcSystem.SelectedTabPage.Text
+                                  End Function).ToList()
+        Assert.Equal({"Staff and Users", "User and Group Security", "Currency Maint.", "Divisions/Customer Types", "Sales Outlets",
+                      "Company Information", "Lookup Maintenance", "System Keys"}, opened)
+        ' (Staff/Users says "Error Populating Users List." once: the first user has no customer type.)
+        Assert.Equal({"Error Populating Users List."}, s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' The menu's Close Current, Close All But Current and Close All Main Tabs close the tabs they
+    ' name and keep the Welcome tab.
+    <Fact>
+    Public Sub MenuClosesTabs()
+        Dim titles = Function() s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).ToList()
+        Dim welcome = s.Main.xtpWelcome.Text
+        s.Boxes.Run(Sub() s.Main.bbiCloseAllTab.PerformClick())
+        s.Open("User Options", "My Customisation")
+        s.Open("Reporting", "Report Creation Tool")
+        s.Boxes.Run(Sub() s.Main.bbiCloseCurTab.PerformClick())
+        Assert.Equal({welcome, "My Customisation"}, titles())
+        s.Open("User Options", "My System Alerts")
+        s.Main.xtcMain.SelectedTabPage = s.Main.xtcMain.TabPages(1)
+        s.Boxes.Run(Sub() s.Main.bbiCloseAllButCurTab.PerformClick())
+        Assert.Equal({welcome, "My Customisation"}, titles())
+        s.Open("User Options", "My System Alerts")
+        s.Boxes.Run(Sub() s.Main.bbiCloseAllTab.PerformClick())
+        Assert.Equal({welcome}, titles())
+        Assert.Equal("My Customisation", s.Open("User Options", "My Customisation").Text)
+    End Sub
+
+    ' Toggle Show Help turns the help on and off for the user, kept in s3USER.
+    <Fact>
+    Public Sub ToggleShowHelpSavesTheUsersChoice()
+        Dim saved = Function() CBool(Sql("SELECT showhelp FROM s3USER WHERE SYSID = ?", s.Main.UserId).Fields("showhelp").Value)
+        s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())
+        Assert.True(s.Main.BarCheckItem1.Checked AndAlso s3GBCode.cnstShowHelp AndAlso saved())
+        s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())
+        Assert.False(s.Main.BarCheckItem1.Checked OrElse s3GBCode.cnstShowHelp OrElse saved())
+    End Sub
+
+    ' A double-click on the tab strip closes the selected tab; on the Welcome tab it shows the
+    ' system information instead.
+    <Fact>
+    Public Sub TabDoubleClickClosesTheTabOrShowsSystemInfo()
         Dim page = s.Open("User Options", "My Customisation")
-        Assert.Equal("My Customisation", page.Text)
+        s.Boxes.Run(Sub() Invoke(s.Main.xtcMain, "OnDoubleClick", EventArgs.Empty))
+        Assert.DoesNotContain(page, s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)())
+        s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Invoke(s.Main.xtcMain, "OnDoubleClick", EventArgs.Empty))
+        Assert.StartsWith("Server Name: 127.0.0.1 (", s.Boxes.Said.Skip(n).Single())
+        Assert.Contains("DB Name: bellhd", s.Boxes.Said.Last())
+        Assert.Contains(s.Main.xtpWelcome, s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)())
+    End Sub
+
+    ' Closing the main window asks first; No keeps the window and its tabs.
+    <Fact>
+    Public Sub ClosingTheMainWindowAsksFirst()
+        Dim no As New MessageBoxes(2)
+        no.Run(Sub() s.Main.Close())
+        Assert.Equal({"Are you sure you want to Exit the System? All Un-Saved work will be lost."}, no.Said)
+        Assert.True(s.Main.Visible)
+        Assert.False(s.Main.IsDisposed)
     End Sub
 End Class

@@ -13,6 +13,7 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
         Private npg As NpgsqlConnection
         Private text As String = ""
+        Private ReadOnly spares As New List(Of NpgsqlConnection)
 
         Public Property ConnectionString As String
             Get
@@ -43,6 +44,8 @@ Namespace Global.System.Data.OleDb
             If npg Is Nothing Then Return
             npg.Dispose()
             npg = Nothing
+            spares.ForEach(Sub(c) c.Dispose())
+            spares.Clear()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -51,7 +54,16 @@ Namespace Global.System.Data.OleDb
 
         Friend Function Session(use As String) As NpgsqlConnection
             If npg Is Nothing Then Throw New InvalidOperationException(use & " requires an open and available Connection. The connection's current state is closed.")
-            Return npg
+            ' While a reader still streams rows, SQL Server's OLE DB provider runs the next command on another
+            ' connection of its own.
+            Dim idle = Function(c As NpgsqlConnection) (c.FullState And ConnectionState.Fetching) = 0
+            If idle(npg) Then Return npg
+            Dim spare = spares.FirstOrDefault(idle)
+            If spare Is Nothing Then
+                spare = TSql.Open(text)
+                spares.Add(spare)
+            End If
+            Return spare
         End Function
     End Class
 
@@ -218,8 +230,8 @@ Namespace Global.System.Data.OleDb
         Public Property SelectCommand As OleDbCommand
 
         Public Function Fill(dataTable As DataTable) As Integer
-            Dim fresh = dataTable.Columns.Count = 0
-            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataTable), c, If(fresh, dataTable, Nothing)))
+            Dim first = dataTable.Columns.Count
+            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataTable), c, dataTable, first))
         End Function
 
         Public Function Fill(dataSet As DataSet) As Integer
@@ -227,16 +239,17 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
-            Dim fresh = Not dataSet.Tables.Contains(srcTable)
-            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataSet, srcTable), c, If(fresh, dataSet.Tables(srcTable), Nothing)))
+            Dim first = If(dataSet.Tables.Contains(srcTable), dataSet.Tables(srcTable).Columns.Count, 0)
+            Return SelectCommand.Run("Fill", Function(c) Named(New NpgsqlDataAdapter(c).Fill(dataSet, srcTable), c, dataSet.Tables(srcTable), first))
         End Function
 
-        ' names the columns of a table that Fill made as SQL Server would (see TSql.Names); gives back count
-        Private Function Named(count As Integer, c As NpgsqlCommand, table As DataTable) As Integer
-            If table Is Nothing Then Return count
-            Dim names = TSql.Names(c.Connection, SelectCommand.CommandText, table.Columns.Cast(Of DataColumn)().Select(Function(x) x.ColumnName).ToArray())
+        ' names the columns that Fill added to a table (from first on) as SQL Server would (see TSql.Names);
+        ' gives back count
+        Private Function Named(count As Integer, c As NpgsqlCommand, table As DataTable, first As Integer) As Integer
+            If table Is Nothing OrElse table.Columns.Count = first Then Return count
+            Dim names = TSql.Names(c.Connection, SelectCommand.CommandText, table.Columns.Cast(Of DataColumn)().Skip(first).Select(Function(x) x.ColumnName).ToArray())
             For i = 0 To names.Length - 1
-                table.Columns(i).ColumnName = names(i)
+                table.Columns(first + i).ColumnName = names(i)
             Next
             Return count
         End Function

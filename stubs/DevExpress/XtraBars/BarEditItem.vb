@@ -66,7 +66,11 @@ Namespace DevExpress.XtraBars
             AddHandler editor.EditValueChanged, Sub()
                                                     If Not mUpdating Then EditValue = editor.EditValue
                                                 End Sub
-            Return New ToolStripControlHost(panel) With {.AutoSize = False}
+            ' Mono's host disposes its editor even when finalized, on another thread, which fails
+            ' once the display is closed; a view is disposed with its strip or link or not at all.
+            Dim host As New ToolStripControlHost(panel) With {.AutoSize = False}
+            GC.SuppressFinalize(host)
+            Return host
         End Function
 
         Friend Overrides Sub UpdateView(link As BarItemLink, v As ToolStripItem)

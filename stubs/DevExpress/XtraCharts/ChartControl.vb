@@ -94,7 +94,17 @@ Namespace DevExpress.XtraCharts
         Public ReadOnly Property ValueNumericOptions As New NumericOptions
     End Class
 
+    ' Diagrams, series, their labels and views: the designer brackets their set-up with BeginInit/EndInit.
+    Public Class ChartElement
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
     Public Class SeriesLabelBase
+        Inherits ChartElement
         Public Property LineVisible As Boolean
         Public Property OverlappingOptionsTypeName As String = ""
     End Class
@@ -110,6 +120,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class SeriesViewBase
+        Inherits ChartElement
         Friend Overridable ReadOnly Property Kind As ViewType
             Get
                 Return ViewType.Bar
@@ -131,6 +142,7 @@ Namespace DevExpress.XtraCharts
 
     ' A series' looks (its template on the chart has the same).
     Public Class SeriesBase
+        Inherits ChartElement
         Private mView As SeriesViewBase = New SideBySideBarSeriesView
         Public Property Label As SeriesLabelBase
         Public Property PointOptionsTypeName As String = ""
@@ -267,11 +279,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class Diagram
-        Implements ISupportInitialize
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
+        Inherits ChartElement
     End Class
 
     Public Class XYDiagram

@@ -178,6 +178,16 @@ Namespace DevExpress.XtraEditors
         Public Shadows Event ItemCheck As ItemCheckEventHandler
         Public Event ItemChecking As ItemCheckingEventHandler
 
+        ' An item's own state as it is added: no user checked it, so no ItemCheck.
+        Friend Sub SetAddedState(index As Integer, state As CheckState)
+            mInCheck = True
+            Try
+                SetItemCheckState(index, state)
+            Finally
+                mInCheck = False
+            End Try
+        End Sub
+
         Protected Overrides Sub OnItemCheck(e As Windows.Forms.ItemCheckEventArgs)
             If mInCheck Then Return
             Dim ce As New ItemCheckingEventArgs(e.Index, e.NewValue, e.CurrentValue)

@@ -11,7 +11,7 @@ CREATE TABLE [dbo].[agHELPDESKJOBS] (
   [dDATE] datetime NULL, [dESTCOMPDATE] datetime NULL, [dLASTDATE] datetime NULL, [dLASTTIME] datetime NULL,
   [dREMINDDATE] datetime NULL, [dTIME] datetime NULL, [iASSIGNEDTO] int NULL, [IDEPTID] int NULL,
   [iJOBINFOID] int NULL, [iJOBNO] int NULL, [iPRIORITY] int NULL, [iREQUESTFROM] int NULL, [iSTATUS] int NULL,
-  [LEGACYJOBNO] int NULL, [sDESC] int NULL, [sLOGGEDBY] nvarchar(255) NULL, [sNOTES] int NULL,
+  [LEGACYJOBNO] nvarchar(255) NULL, [sDESC] nvarchar(max) NULL, [sLOGGEDBY] nvarchar(255) NULL, [sNOTES] nvarchar(max) NULL,
   [sREQTYPE] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[agHELPDESKMAIN] (

@@ -8,9 +8,9 @@ INSERT INTO [dbo].[s3USER] ([SYSID], [USERNAME], [PASSWORD], [ENABLED], [ACCESSL
   (1, 'ADMIN', '242A2E3B37', 1, 10, GETDATE(), 0),
   (2, 'SYSTEM', '', 0, 0, GETDATE(), 0)
 GO
-INSERT INTO [dbo].[s3STAFF] ([SYSID], [USERid], [FORENAME], [SURNAME], [DEPARTMENT], [ENABLED], [EMAIL]) VALUES
-  (1, 1, 'System', 'Administrator', 1, 1, ''),
-  (2, 2, 'System', 'Alerts', 1, 0, '')
+INSERT INTO [dbo].[s3STAFF] ([SYSID], [USERid], [STAFFID], [FORENAME], [SURNAME], [DEPARTMENT], [ENABLED], [CANSELL], [EMAIL]) VALUES
+  (1, 1, 'ADMIN', 'System', 'Administrator', 1, 1, 0, ''),
+  (2, 2, 'SYSTEM', 'System', 'Alerts', 1, 0, 0, '')
 GO
 INSERT INTO [dbo].[s3USERCUSTOM] ([SYSID], [USERID], [RGBRED], [RGBGREEN], [RGBBLUE], [SHOWSHORTCUTS]) VALUES (1, 1, 156, 194, 236, 0)
 GO

@@ -394,7 +394,8 @@ Namespace DevExpress.XtraEditors.Controls
             it.Owner = mOwner
             Dim state = it.StoredState
             Dim i = mOwner.Items.Add(it)
-            If state <> CheckState.Unchecked Then mOwner.SetItemCheckState(i, state)
+            If state = CheckState.Unchecked Then Return i
+            If TypeOf mOwner Is BaseCheckedListBoxControl Then DirectCast(mOwner, BaseCheckedListBoxControl).SetAddedState(i, state) Else mOwner.SetItemCheckState(i, state)
             Return i
         End Function
         Public Function Add(value As Object, isChecked As Boolean) As Integer
