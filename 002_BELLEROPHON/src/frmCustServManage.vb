@@ -153,7 +153,7 @@ Public Class frmCustServManage
             End If
 
 
-            rsSearch.Open(mySQL, myDad.myConnection)
+            rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
             lRow = rsSearch.RecordCount
             cboxCustServPeople.Items.Clear()
             If rsSearch.RecordCount > 0 Then
@@ -218,7 +218,7 @@ Public Class frmCustServManage
                         "WHERE cGIVENTO=" & CStr(arrCUSTSERVPEOPLE(i).SYSID)
                 mySQL = mySQL & " AND cESTJOBDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "'"
                 mySQL = mySQL & " AND cESTJOBDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'"
-                rsSearch.Open(mySQL, myDad.myConnection)
+                rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
                 lRowTotal = rsSearch.RecordCount
                 ' Counts are padded to three digits because the comparer sorts on text. "009" then
                 ' sorts before "010", which holds up to 999.
@@ -231,7 +231,7 @@ Public Class frmCustServManage
                         "WHERE cGIVENTO=" & CStr(arrCUSTSERVPEOPLE(i).SYSID) & " AND cSTATUS=" & myCompSYSID.ToString
                 mySQL = mySQL & " AND cESTJOBDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "'"
                 mySQL = mySQL & " AND cESTJOBDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'"
-                rsSearch.Open(mySQL, myDad.myConnection)
+                rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
                 lRowStatus = rsSearch.RecordCount
 
                 myListItems.SubItems.Add(Format(lRowStatus, "000"))
@@ -243,7 +243,7 @@ Public Class frmCustServManage
                        "WHERE cGIVENTO=" & CStr(arrCUSTSERVPEOPLE(i).SYSID) & " AND cSTATUS<>" & myCompSYSID.ToString
                 mySQL = mySQL & " AND cESTJOBDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "'"
                 mySQL = mySQL & " AND cESTJOBDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'"
-                rsSearch.Open(mySQL, myDad.myConnection)
+                rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
                 lRowNotComplete = rsSearch.RecordCount
 
                 myListItems.SubItems.Add(Format(lRowNotComplete, "000"))
@@ -270,7 +270,7 @@ Public Class frmCustServManage
                 mySQL = "SELECT COUNT(*) as myOverdue " & _
                         "FROM s3CUSTSERVICE " & _
                         myWhere2
-                rsSearch.Open(mySQL, myDad.myConnection)
+                rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
                 myOverDue = rsSearch.Fields("myOverdue").Value
                 lRowOverdue = myOverDue
                 myListItems.SubItems.Add(Format(lRowOverdue, "000"))
@@ -321,7 +321,7 @@ Public Class frmCustServManage
                 mySQL = mySQL & " AND cESTJOBDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "'"
                 mySQL = mySQL & " AND cESTJOBDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'"
 
-                rsSearch.Open(mySQL, myDad.myConnection)
+                rsSearch.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
                 If rsSearch.RecordCount = 0 Then
                     myEstDateChanged = 0
                 Else
@@ -512,18 +512,18 @@ Public Class frmCustServManage
 
             'GIVENTO
             mySQL = "SELECT * FROM s3CUSTSERVICE WHERE cGIVENTO=" & CStr(lviewData.SelectedItems(0).Text)
-            rsSearch2.Open(mySQL, myDad.myConnection)
+            rsSearch2.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
             lblTotJobs.Text = CStr(rsSearch2.RecordCount)
             rsSearch2.Close()
 
             'COMPLETED
             mySQL = "SELECT * FROM s3CUSTSERVICE WHERE cGIVENTO=" & CStr(lviewData.SelectedItems(0).Text) & " AND cSTATUS=" & myCompSYSID.ToString
-            rsSearch2.Open(mySQL, myDad.myConnection)
+            rsSearch2.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
             lblTotComp.Text = CStr(rsSearch2.RecordCount)
             rsSearch2.Close()
 
             mySQL = "SELECT * FROM s3CUSTSERVICE WHERE cGIVENTO=" & CStr(lviewData.SelectedItems(0).Text) & " AND cSTATUS<>" & myCompSYSID.ToString
-            rsSearch2.Open(mySQL, myDad.myConnection)
+            rsSearch2.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
             lblTotNotComp.Text = CStr(rsSearch2.RecordCount)
             rsSearch2.Close()
 
@@ -539,7 +539,7 @@ Public Class frmCustServManage
             mySQL = "SELECT * " & _
                     "FROM s3CUSTSERVICE " & _
                     myWhere2
-            rsSearch2.Open(mySQL, myDad.myConnection)
+            rsSearch2.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic)
             lblTotOverdue.Text = CStr(rsSearch2.RecordCount)
             rsSearch2.Close()
 

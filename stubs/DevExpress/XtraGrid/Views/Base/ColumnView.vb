@@ -639,7 +639,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If args.Handled Then e.Handled = True : Return
             Dim selected = (e.State And DataGridViewElementStates.Selected) <> 0
             If Not selected Then e.CellStyle.BackColor = a.BackColor : e.CellStyle.ForeColor = a.ForeColor
-            e.CellStyle.Font = a.Font
+            ' A font set anew on each paint (a handler's New Font) restyles the cell and paints it again: set it only when it differs.
+            If Not Equals(e.CellStyle.Font, a.Font) Then e.CellStyle.Font = a.Font
             If args.DisplayText <> text Then Tables.PaintText(e, args.DisplayText, a.Font, e.CellBounds, TextFormatFlags.Left)
         End Sub
 
