@@ -4,17 +4,17 @@ Imports Xunit.Abstractions
 
 ' Jobs of the Analysis, Customer Services, HR & Training and I.T. groups (see ../shared/notes/jobs.md),
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
-<Collection("Helpdesk")>
-Public Class AnalysisHrItJobs
-    Private ReadOnly s As HelpdeskSession
+' The steps the job tests share: opening a link, answering the boxes, entering what a user enters.
+Public MustInherit Class AnalysisHrItSteps
+    Protected ReadOnly s As Session
     Private ReadOnly out As ITestOutputHelper
 
-    Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
+    Protected Sub New(ByVal s As Session, ByVal out As ITestOutputHelper)
         Me.s = s
         Me.out = out
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+    Protected Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
         Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
         For Each v In values
             cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
@@ -24,7 +24,7 @@ Public Class AnalysisHrItJobs
 
     ' Runs a step as s.Boxes.Run does, also answering the program's error box (frmMsgBoxBigNew)
     ' and keeping what it said.
-    Private Sub Run(ByVal stepToRun As Action)
+    Protected Sub Run(ByVal stepToRun As Action)
         Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.OfType(Of frmMsgBoxBigNew)().Where(Function(x) x.Visible).ToList()
@@ -46,7 +46,7 @@ Public Class AnalysisHrItJobs
     ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
     ' click makes it, and the link is clicked. The job's tab (the program keeps one of each) is
     ' closed first.
-    Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+    Protected Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
         Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
         Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
         s.Main.nbcMain.ActiveGroup = g
@@ -56,7 +56,7 @@ Public Class AnalysisHrItJobs
     End Function
 
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
-    Private Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
+    Protected Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = title).ToList()
             p.Dispose()
         Next
@@ -65,7 +65,7 @@ Public Class AnalysisHrItJobs
         Return page
     End Function
 
-    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+    Protected Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         Dim t = target.GetType()
         Dim m As MethodInfo = Nothing
         While m Is Nothing
@@ -76,16 +76,37 @@ Public Class AnalysisHrItJobs
     End Sub
 
     ' What the message boxes said while a step ran.
-    Private Function Says(ByVal stepToRun As Action) As List(Of String)
+    Protected Function Says(ByVal stepToRun As Action) As List(Of String)
         Dim n = s.Boxes.Said.Count
         Run(stepToRun)
         Return s.Boxes.Said.Skip(n).ToList()
     End Function
 
     ' A member of staff as Staff/Users saves one, in a department.
-    Private Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean)
+    Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean)
         Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             id, forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+    End Sub
+
+    ' A Customer Services call as the Log saves it.
+    Protected Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
+        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
+            "VALUES (?, ?, ?, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, ?, ?, 1)",
+            id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
+    End Sub
+
+    Protected Sub Note(ByVal text As String)
+        IO.File.AppendAllText("/tmp/analysis-explore.txt", text & vbLf)
+    End Sub
+
+End Class
+
+<Collection("Helpdesk")>
+Public Class AnalysisHrItJobs
+    Inherits AnalysisHrItSteps
+
+    Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
+        MyBase.New(s, out)
     End Sub
 
     ' Log Maintenance adds the communication and request types a call is logged with; a second
@@ -190,13 +211,6 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"LAPTOP", "PAYROLL", "FAULT", "HIGH", "OPEN", "Will not boot", "920002", "REINSTALL"}, Enumerable.Range(1, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
-    ' A Customer Services call as the Log saves it.
-    Private Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
-        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
-            "VALUES (?, ?, ?, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, ?, ?, 1)",
-            id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
-    End Sub
-
     ' Log Management counts each Sales Office member's calls due this month: all, completed and
     ' not completed.
     <Fact>
@@ -229,8 +243,33 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
     End Sub
 
-    Private Sub Note(ByVal text As String)
-        IO.File.AppendAllText("/tmp/analysis-explore.txt", text & vbLf)
+    <Fact>
+    Public Sub Explore()
+        For Each gi In {"Analysis|Intake Analysis", "Analysis|Sales Analysis", "Analysis|Geographical Analysis", "Analysis|Performance Targets", "Analysis|Analysis Relationships",
+                        "Customer Services|Log", "Customer Services|Log Maintenance", "Customer Services|Log Management", "HR & Training|HR",
+                        "I.T.|HelpDesk", "I.T.|HelpDesk Maintenance", "I.T.|HelpDesk Management"}
+            Dim p = gi.Split("|"c)
+            Dim n = s.Boxes.Said.Count
+            Dim err = ""
+            Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+            Try
+                page = Open(p(0), p(1))
+            Catch ex As Exception
+                err = If(ex.InnerException, ex).ToString()
+            End Try
+            IO.File.AppendAllText("/tmp/analysis-explore.txt", gi & " -> " & If(page?.Text, "") & " said [" & String.Join(" / ", s.Boxes.Said.Skip(n)) & "] " & err & vbLf)
+        Next
+    End Sub
+End Class
+
+' HR & Training works the staff roles of the C.R.M. (frmCustRole), whose tables only the C.R.M.
+' edition's database has: its jobs are tried on that database.
+<Collection("CRM")>
+Public Class HrJobs
+    Inherits AnalysisHrItSteps
+
+    Public Sub New(ByVal s As CrmSession, ByVal out As ITestOutputHelper)
+        MyBase.New(s, out)
     End Sub
 
     <Fact>
@@ -238,7 +277,7 @@ Public Class AnalysisHrItJobs
         AddStaff(950001, "Harriet", "Resources", 1, False)
         AddStaff(950002, "Peter", "Payroll", 1, False)
         Dim hr = Session.Find(Of frmHRMain)(OpenFresh("HR & Training", "HR", "HR"))
-        For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnTimeAndAttendance, hr.barbttnOverview}
+        For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
             Dim said As List(Of String) = Nothing
             Dim err = ""
             Try
@@ -252,8 +291,17 @@ Public Class AnalysisHrItJobs
         Note("cal rows " & cal.gridViewStaff.RowCount)
         Try
             Dim staff = Session.Find(Of frmHRStaff)(hr)
+            Run(Sub() hr.barbttnStaff.PerformClick())
+            Dim chain = ""
+            Dim c As Control = cal.bttnStaffView
+            While c IsNot Nothing
+                chain &= c.GetType().Name & ":" & c.Name & ":" & c.Visible & " > "
+                c = c.Parent
+            End While
+            Note("chain " & chain & " enabled " & cal.bttnStaffView.Enabled & " canselect " & cal.bttnStaffView.CanSelect)
             Run(Sub() cal.gridViewStaff.FocusedRowHandle = 0)
-            Note("view said " & String.Join(" / ", Says(Sub() cal.bttnStaffView.PerformClick())) & " tab " & staff.tabStaff.SelectedTabPage.Text)
+            Note("focused " & cal.gridViewStaff.FocusedRowHandle & " tabs " & staff.tabStaff.TabPages.Count & " mum " & (cal.myMum Is staff) & " row0 " & String.Join(",", cal.gridViewStaff.GetDataRow(0).ItemArray))
+            Note("view said " & String.Join(" / ", Says(Sub() cal.bttnStaffView.PerformClick())) & " tab " & staff.tabStaff.SelectedTabPage.Text & " tabs " & staff.tabStaff.TabPages.Count)
             Dim det = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
             Note("print1 " & String.Join(" / ", Says(Sub() det.bttnInsert.PerformClick())) & " " & det.bttnInsert.Text)
             Note("print2 " & String.Join(" / ", Says(Sub() det.bttnInsert.PerformClick())) & " " & det.bttnInsert.Text)
@@ -273,21 +321,4 @@ Public Class AnalysisHrItJobs
         End Try
     End Sub
 
-    <Fact>
-    Public Sub Explore()
-        For Each gi In {"Analysis|Intake Analysis", "Analysis|Sales Analysis", "Analysis|Geographical Analysis", "Analysis|Performance Targets", "Analysis|Analysis Relationships",
-                        "Customer Services|Log", "Customer Services|Log Maintenance", "Customer Services|Log Management", "HR & Training|HR",
-                        "I.T.|HelpDesk", "I.T.|HelpDesk Maintenance", "I.T.|HelpDesk Management"}
-            Dim p = gi.Split("|"c)
-            Dim n = s.Boxes.Said.Count
-            Dim err = ""
-            Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-            Try
-                page = Open(p(0), p(1))
-            Catch ex As Exception
-                err = If(ex.InnerException, ex).ToString()
-            End Try
-            IO.File.AppendAllText("/tmp/analysis-explore.txt", gi & " -> " & If(page?.Text, "") & " said [" & String.Join(" / ", s.Boxes.Said.Skip(n)) & "] " & err & vbLf)
-        Next
-    End Sub
 End Class
