@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' Answers the program's own message boxes (frmcMsgBox, frmcMsgBoxBig, frmMsgBoxOKNew) while a step runs, the way a
+' Answers the program's own message boxes (frmcMsgBox, frmcMsgBoxBig, frmMsgBoxBigNew, frmMsgBoxOKNew) while a step runs, the way a
 ' user would, and keeps what each one said.
 Public Class MessageBoxes
     Public ReadOnly Said As New List(Of String)
@@ -36,6 +36,10 @@ Public Class MessageBoxes
                 Dim box = DirectCast(f, frmcMsgBoxBig)
                 Said.Add(box.Prompt)
                 box.Button1.PerformClick()
+            ElseIf TypeOf f Is frmMsgBoxBigNew Then
+                Dim box = DirectCast(f, frmMsgBoxBigNew)
+                Said.Add(box.Prompt)
+                If answer = 2 AndAlso box.Button2.Visible Then box.Button2.PerformClick() Else box.Button1.PerformClick()
             ElseIf TypeOf f Is frmMsgBoxOKNew Then
                 Dim box = DirectCast(f, frmMsgBoxOKNew)
                 Said.Add(box.Prompt)
