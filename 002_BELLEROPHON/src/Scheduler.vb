@@ -210,7 +210,8 @@ Public Class Scheduler
 
                 Dim pnlBox As New Panel()
                 rtfBox.Dock = DockStyle.Fill
-                rtfBox.Rtf = BoxText(iButtons + (7 * (yButtons - 1)))
+                ' A box not yet given text holds Nothing, which Mono's Rtf refuses (.NET takes it as empty).
+                rtfBox.Rtf = If(BoxText(iButtons + (7 * (yButtons - 1))), "")
                 pnlBox.Width = (pMain.Width / 7) - 0 '5, x margini
                 pnlBox.Height = (pMain.Height - 100) / 4 '5, y margini
                 pnlBox.BorderStyle = BorderStyle.FixedSingle
@@ -275,7 +276,7 @@ Public Class Scheduler
                 iBox = iBox + 1
                 ' Each panel's only child is its RichTextBox.
                 rBox = pMain.Controls.Item(ctl).Controls(0)
-                rBox.Rtf = BoxText(iBox)
+                rBox.Rtf = If(BoxText(iBox), "")
                 pMain.Controls.Item(ctl).Controls(0).BackColor = cStdBackCol(iBox)
                 pMain.Controls.Item(ctl).Controls(0).ForeColor = cStdForeCol(iBox)
             End If
@@ -338,7 +339,9 @@ Public Class Scheduler
         UpdateSched()
     End Sub
 
-    Private Sub evMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
+    ' Joined to each box only: pTop and pMain cover the control, so .NET never raises its own
+    ' MouseEnter, while Mono raises it as the pointer enters a child (and the control has no Tag).
+    Private Sub evMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim sName As String = "b" + sender.tag.ToString
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
@@ -349,7 +352,7 @@ Public Class Scheduler
         Next
     End Sub
 
-    Private Sub evMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
+    Private Sub evMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim sName As String = "b" + sender.tag.ToString
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
