@@ -87,7 +87,8 @@ Partial Public Class frmBellerophon
                 STR = "SELECT s3PURCHASINGPOWER.STAFFID "
                 STR = STR & "FROM s3PURCHASINGPOWER LEFT OUTER JOIN "
                 STR = STR & "s3STAFF ON s3PURCHASINGPOWER.STAFFID = s3STAFF.STAFFID "
-                STR = STR & "WHERE s3STAFF.USERid =" & Str(.UserId)
+                ' Conversion.Str: the local STR hides Str(), and STR(.UserId) is that text's character at .UserId.
+                STR = STR & "WHERE s3STAFF.USERid =" & Conversion.Str(.UserId)
                 ' A keyset cursor is needed so RecordCount returns the real number of rows. A
                 ' forward-only cursor reports -1.
                 REC.Open(STR, .myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
