@@ -74,8 +74,10 @@ Public Class frmPOInv
         ' This column order must match the values built for the insert in
         ' gvItems_CellValueChanged.
         myFields = "SYSPOLINEINV,iPONO,iPOLINEID,fINVQTY,fINVAMOUNT,iUSERIDADD,dDATETIMEADD,iUSERIDMOD,dDATETIMEMOD,SYSPOLINEINVDIFFREASONS,bPAY"
-        dtpFrom.DateTime = Now.AddDays(-7)
+        ' To first: an empty editor's DateTime is DateTime.MinValue, so From set first is "after"
+        ' an empty To, and dtpFrom_EditValueChanged takes 7 days off MinValue, which throws.
         dtpTo.DateTime = Now
+        dtpFrom.DateTime = Now.AddDays(-7)
         PopPOList("AND pDATE>='" & Format(dtpFrom.DateTime, "MM/dd/yyyy") & "' AND pDATE<='" & Format(dtpTo.DateTime, "MM/dd/yyyy") & "'", "")
         PopSuppliers()
         PopDiffReasons()

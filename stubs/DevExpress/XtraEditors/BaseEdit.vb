@@ -162,9 +162,10 @@ Namespace DevExpress.XtraEditors
                 mBack = value : MyBase.BackColor = value : SetInnerBack(value)
             End Set
         End Property
-        ' A text box can't be transparent: it keeps its own colour and the editor shows the parent's.
+        ' Of the controls an editor hosts only a check box, panel or picture box can be transparent: the
+        ' others keep their own colour and the editor shows the parent's.
         Private Sub SetInnerBack(c As Color)
-            If c.A = 255 OrElse Not TypeOf Inner Is TextBoxBase Then Inner.BackColor = c
+            If c.A = 255 OrElse TypeOf Inner Is CheckBox OrElse TypeOf Inner Is Panel OrElse TypeOf Inner Is PictureBox Then Inner.BackColor = c
         End Sub
         Friend ReadOnly Property BackColorSet As Boolean
             Get
