@@ -169,6 +169,11 @@ Namespace SqlServerStandIn
                                                              Dim a = lits(CInt(m.Groups(1).Value))
                                                              Return If(a(0) = "'"c, "AS " & Ident(a.Substring(1, a.Length - 2).Replace("''", "'")), m.Value)
                                                          End Function, Opt)
+            ' ORDER BY 'name' sorts by the select-list column so named, as SQL Server takes it (PostgreSQL refuses a constant there)
+            s = Regex.Replace(s, "(?<=\bORDER\s+BY\s+([^;()]*,\s*)?)\x01(\d+)\x02(?=\s*(ASC\b|DESC\b)?\s*([,);]|$))", Function(m)
+                                                                                                                   Dim a = lits(CInt(m.Groups(2).Value)), id = Ident(a.Substring(1, a.Length - 2).Replace("''", "'"))
+                                                                                                                   Return If(a(0) = "'"c AndAlso Regex.IsMatch(s, "\bAS\s+" & Regex.Escape(id) & "(?!\w)", Opt), id, m.Value)
+                                                                                                               End Function, Opt)
             s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
             ' name = x in a select list -> x AS name
             Dim eqs = Regex.Matches(s, "(?<=[\s,])(""[^""]*""|\w+)\s*=(?![=<>])", Opt)
