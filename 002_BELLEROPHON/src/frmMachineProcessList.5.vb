@@ -133,7 +133,7 @@ Partial Public Class frmMachineProcessList
         sSQL = sSQL & "agMACHINES ON agMACHINEPRODUCTTYPES.sMACHINEID = agMACHINES.sSYSMACHINES INNER JOIN "
         sSQL = sSQL & "agMACHINEGROUPS ON agMACHINES.sGROUPID = agMACHINEGROUPS.sSYSMACHINEGROUPS INNER JOIN "
         sSQL = sSQL & "s3STOCKTYPES ON agMACHINEPRODUCTTYPES.sPRODUCTID = s3STOCKTYPES.sTYPECODE "
-        sSQL = sSQL + "WHERE agMACHINEGROUPS.sSYSMACHINEGROUPS = " & GlobGroupNumber
+        sSQL = sSQL + "WHERE agMACHINEGROUPS.sSYSMACHINEGROUPS = '" + Replace(GlobGroupNumber, "'", "''") + "'"
         sSQL = sSQL & " ORDER BY Type"
         rsTypes.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
