@@ -1,0 +1,127 @@
+Imports System.Reflection
+
+' Faults that sat under the jobs of many modules (issue 17), each met through a screen that showed
+' it: the program's error box, Mono's RichTextBox, Str() hidden by a variable, the editors'
+' stand-ins and ORDER BY 'alias'. Items of the groups the trial hides are opened behind the licence
+' gate by their navigation link.
+<Collection("Helpdesk")>
+Public Class SharedFaults
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' Clicks the link of a navigation item as its link label does, in a group the trial hides.
+    Private Function OpenBehindGate(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        Dim g = s.Main.nbcMain.Groups.Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Single(Function(l) l.Caption = item)
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' A screen that throws from a user's click shows the program's error box, which the tests answer
+    ' and keep: My CRM Alerts, clicked behind the gate in the Help Desk edition, whose database holds
+    ' no CRM tables.
+    <Fact>
+    Public Sub AnErrorFromAClickComesBackInTheErrorBox()
+        Dim link = s.Main.nbcMain.Groups.Single(Function(g) g.Caption = "User Options").ItemLinks.Single(Function(l) l.Caption = "My CRM Alerts")
+        Dim click = DirectCast([Delegate].CreateDelegate(GetType(Action(Of DevExpress.XtraNavBar.NavBarItemLink)), s.Main.nbcMain,
+                                                         GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)), Action(Of DevExpress.XtraNavBar.NavBarItemLink))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() s.Main.BeginInvoke(click, link))
+        Assert.Contains(s.Boxes.Said.Skip(n), Function(m) m.Contains("does not exist"))
+        Assert.True(CInt(Sql("SELECT COUNT(*) AS N FROM agUNHANDLEDEXCEPTIONS WHERE vERRMESSAGE LIKE ?", "%does not exist%").Fields("N").Value) > 0)
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
+            p.Dispose()
+        Next
+    End Sub
+
+    ' Customer Services > Log Scheduler shows each day's jobs in its box, today's in the first.
+    <Fact>
+    Public Sub LogSchedulerShowsTodaysJobs()
+        Sql("INSERT INTO s3CUSTSERVICESTATUS (SYSID, cSTATUS) VALUES (?, ?)", 910001, "OPEN")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 910011, "CR", "Change request")
+        Sql("INSERT INTO s3CUSTSERVICEPRIORITY (SYSID, cPRIORITY, cDAYS) VALUES (?, ?, ?)", 910012, "HIGH", 2)
+        ' as Help Me logs a job: the priority's id in cPRIORITY and cDAYSTOCOMP
+        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cESTJOBDATE, cLASTUPDDATE, cSTATUS, cREQTYPE, cPRIORITY, cDAYSTOCOMP) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            910002, 910002, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), 910001, 910011, 910012, 910012)
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmCustServSched)(OpenBehindGate("Customer Services", "Log Scheduler"))
+        Dim firstBox = f.CustServSched.Controls.Find("b1", True).Single().Text
+        Assert.Contains("1 Job(s)", firstBox)
+        Assert.Contains("910002(1)", firstBox)
+        Assert.Equal({"Change request", "HIGH"}, {f.lviewJobs.Items(0).SubItems(2).Text, f.lviewJobs.Items(0).SubItems(3).Text})
+        Assert.Empty(s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Finance > Purchasing opens its menu for a user whose staff record has purchasing power.
+    <Fact>
+    Public Sub PurchasingOpensForAUserWithPurchasingPower()
+        Dim staffId = CStr(Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
+        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "910003", s.Main.UserId)
+        Try
+            Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 5000, 50000, "False")
+            Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 910005, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+            Dim n = s.Boxes.Said.Count
+            Dim page = OpenBehindGate("Finance", "Purchasing")
+            Assert.Equal("Purchasing", page.Text)
+            Assert.IsType(Of myPurchasingMenu)(page.Controls(0))
+            Assert.Empty(s.Boxes.Said.Skip(n))
+        Finally
+            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+        End Try
+    End Sub
+
+    ' Manufacturing > Capacity Forecast opens showing four weeks (its weeks editor, a spin editor,
+    ' has a transparent back colour).
+    <Fact>
+    Public Sub CapacityForecastOpens()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmCapacityForecastTabs)(OpenBehindGate("Manufacturing", "Capacity Forecast"))
+        Assert.Equal("Capacity Forecast", s.Main.xtcMain.SelectedTabPage.Text)
+        Assert.Equal(4, CInt(f.WeeksSpin.Text))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Stock > Stock Valuations opens with its valuation methods.
+    <Fact>
+    Public Sub StockValuationsOpens()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmStockVals)(OpenBehindGate("Stock & M.R.P", "Stock Valuations"))
+        Assert.Equal("Stock Valuations", s.Main.xtcMain.SelectedTabPage.Text)
+        Assert.NotEmpty(f.rgValMethod.Properties.Items)
+        Assert.Empty(s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Finance > PO Invoicing opens on the last week: From a week ago, To today.
+    <Fact>
+    Public Sub POInvoicingOpensOnTheLastWeek()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmPOInv)(OpenBehindGate("Finance", "PO Invoicing"))
+        Assert.Equal(Today.AddDays(-7), f.dtpFrom.DateTime.Date)
+        Assert.Equal(Today, f.dtpTo.DateTime.Date)
+        Assert.Empty(s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Stock > Routes New lists the routes by machine group, then by description.
+    <Fact>
+    Public Sub RoutesNewListsRoutesByGroupThenDescription()
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP) VALUES (?, ?, ?)", 910006, "Saws", "False")
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP) VALUES (?, ?, ?)", 910007, "Edgers", "False")
+        For Each r In {({"910008", "910006", "S2", "Rip"}), ({"910009", "910007", "E1", "Edge"}), ({"910010", "910006", "S1", "Cross cut"})}
+            Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), r(1), r(2), r(3), 1)
+        Next
+        Dim f = Session.Find(Of frmRoutes)(OpenBehindGate("Stock & M.R.P", "Routes New"))
+        Assert.Equal({"E1", "S1", "S2"}, Enumerable.Range(0, f.GvRoutes.RowCount).Select(Function(i) CStr(f.GvRoutes.GetRowCellValue(i, "Code"))))
+    End Sub
+End Class
