@@ -269,7 +269,8 @@ Sub1:
         End If
         ' Database dates are written as MM/dd/yyyy literals, while the note lines use dd/MM/yyyy.
         ' Empty time spent is stored as 0. Any other text must convert to an integer.
-        STR = "UPDATE s3ITHELPDESK SET hESTJOBTIME = '" & Format(dtpaEstCompDate.Value, "MM/dd/yyyy") & "',hNOTES = ?,hLASTUPDATEBY = " & Str(myDad.UserId) & ",hLASTDATE = '" & Format(Now, "MM/dd/yyyy") & "',hLASTTIME = '" & Format(Now, "HH:mm") & "',hCHARGEABLE = '" & chkbCharge.Checked.ToString & "',hTIMESPENT = " & myTimespent.ToString & " WHERE SYSID=?"
+        ' Conversion.Str: the local STR hides Str(), and STR(myDad.UserId) is a character of its last text.
+        STR = "UPDATE s3ITHELPDESK SET hESTJOBTIME = '" & Format(dtpaEstCompDate.Value, "MM/dd/yyyy") & "',hNOTES = ?,hLASTUPDATEBY = " & Conversion.Str(myDad.UserId) & ",hLASTDATE = '" & Format(Now, "MM/dd/yyyy") & "',hLASTTIME = '" & Format(Now, "HH:mm") & "',hCHARGEABLE = '" & chkbCharge.Checked.ToString & "',hTIMESPENT = " & myTimespent.ToString & " WHERE SYSID=?"
         myAmendJobCOMMAND.CommandText = STR
         myAmendJobCOMMAND.Parameters.Clear()
         ' OleDb binds "?" placeholders by position, not by name, so the notes parameter must be
