@@ -2,7 +2,7 @@
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
 ' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
-' names, T-SQL type names and DDL, AS 'alias', alias = x, a bare LIMIT, '' and a time alone as a
+' names, T-SQL type names and DDL, AS 'alias', ORDER BY 'alias', alias = x, a bare LIMIT, '' and a time alone as a
 ' datetime column's value), binds values, gives SQL Server's native error numbers, and names
 ' result columns as SQL Server would (PostgreSQL gives them in lower case).
 Imports System.Globalization
