@@ -77,7 +77,7 @@ Namespace SqlServerStandIn
             Dim db As String = Nothing
             Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
-            If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW)\b", Opt) Then
+            If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
                 Record(conn, Declared(Tokens(sql)))
                 SyncLock datetimes
                     datetimes.Remove(conn.Host & ":" & conn.Port & "/" & conn.Database)
@@ -197,6 +197,8 @@ Namespace SqlServerStandIn
                 useDb = use.Groups(1).Value.Trim(""""c).ToLowerInvariant()
                 s = s.Substring(use.Length)
             End If
+            ' a batch of a procedure's name alone runs it, as EXEC name does; a procedure is a function of its rows
+            If Regex.IsMatch(s, "^\s*[\w.""]+[\s;]*$") AndAlso Not Regex.IsMatch(s, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE)\b", RegexOptions.IgnoreCase) Then s = "EXEC " & s
             s = Regex.Replace(s, "^\s*EXEC(UTE)?\s+([\w.""]+)\s*(.*?)[\s;]*$", "SELECT * FROM $2($3)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "\bINSERT\s+(?!INTO\b)(?=[\w.""]+\s*(\(|VALUES\b|SELECT\b))", "INSERT INTO ", Opt)
             s = Regex.Replace(s, "\bDELETE\s+(?!FROM\b)(?=[\w.""]+\s*(WHERE\b|;|$))", "DELETE FROM ", Opt)
@@ -253,6 +255,17 @@ Namespace SqlServerStandIn
                    Regex.IsMatch(before, "(\b(ON|FOR|AFTER|BEFORE|OF|OR|INSTEAD|GRANT|REVOKE)|[,(;])\s*$", RegexOptions.IgnoreCase) Then Continue For
                 s = before & "; " & s.Substring(ms(k).Index)
             Next
+            ' CREATE PROCEDURE name @a type, ... AS SELECT ...: tsql_procedure (tsql.sql) makes it a function
+            ' name(type, ...) returning the SELECT's rows, @a being $1 there (bit is passed as 0 or 1)
+            Dim proc = Regex.Match(s, "^\s*CREATE\s+PROC(EDURE)?\s+([\w.""]+)\s*\(?(.*?)\)?\s*\bAS\b(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If proc.Success Then
+                Dim body = proc.Groups(4).Value, types As New List(Of String)
+                For Each p As Match In Regex.Matches(proc.Groups(3).Value, "@(\w+)\s+(\w+(\s*\([\d,\s]*\))?)")
+                    types.Add("'" & Regex.Replace(p.Groups(2).Value, "^bit$", "integer", RegexOptions.IgnoreCase) & "'")
+                    body = Regex.Replace(body, "@" & p.Groups(1).Value & "\b", "$$" & types.Count, RegexOptions.IgnoreCase)
+                Next
+                s = "SELECT tsql_procedure('" & proc.Groups(2).Value.Replace("'", "''") & "', ARRAY[" & String.Join(", ", types) & "]::text[], $tsql$" & body & "$tsql$)"
+            End If
             If dates IsNot Nothing Then Dated(s, lits, dates)
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
         End Function
@@ -399,15 +412,18 @@ Namespace SqlServerStandIn
             Dim r As New List(Of String())
             For k = 0 To t.Count - 4
                 Dim verb = t(k).ToUpperInvariant(), what = t(k + 1).ToUpperInvariant(), j = k + 2
-                If (verb <> "CREATE" AndAlso verb <> "ALTER") OrElse (what <> "TABLE" AndAlso what <> "VIEW") Then Continue For
+                If (verb <> "CREATE" AndAlso verb <> "ALTER") OrElse (what <> "TABLE" AndAlso what <> "VIEW" AndAlso what <> "PROC" AndAlso what <> "PROCEDURE") Then Continue For
                 Do While j + 2 < t.Count AndAlso t(j + 1) = "."
                     j += 2
                 Loop
                 Dim table = Name(t(j)), cols As New List(Of String)
                 If table Is Nothing OrElse table.StartsWith("#") OrElse j + 2 >= t.Count Then Continue For
                 Dim nx = t(j + 1).ToUpperInvariant()
+                Dim sel = t.FindIndex(j, Function(x) x.Equals("AS", StringComparison.OrdinalIgnoreCase))
                 If what = "VIEW" AndAlso nx = "AS" AndAlso t(j + 2).ToUpperInvariant() = "SELECT" Then
                     cols = Items(t, j + 3, Ends).ConvertAll(AddressOf Output)
+                ElseIf what.StartsWith("PROC") AndAlso sel > 0 AndAlso sel + 1 < t.Count AndAlso t(sel + 1).ToUpperInvariant() = "SELECT" Then
+                    cols = Items(t, sel + 2, Ends).ConvertAll(AddressOf Output)
                 ElseIf what = "TABLE" AndAlso ((verb = "CREATE" AndAlso nx = "(") OrElse (verb = "ALTER" AndAlso nx = "ADD")) Then
                     cols = Items(t, j + 2, If(verb = "CREATE", "", Stmts)).ConvertAll(Function(c) If(c.Count = 0 OrElse " CONSTRAINT PRIMARY UNIQUE FOREIGN CHECK INDEX ".Contains(" " & c(0).ToUpperInvariant() & " "), Nothing, Name(c(0))))
                 End If

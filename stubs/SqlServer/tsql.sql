@@ -147,6 +147,24 @@ CREATE OR REPLACE FUNCTION tsql_style(d timestamp, style integer) RETURNS text L
     ELSE to_char(d, 'Mon ') || lpad(extract(day FROM d)::text, 2) || to_char(d, ' YYYY ')
       || lpad(to_char(d, 'FMHH12:MI'), 5) || to_char(d, 'AM') END $$;
 
+-- CREATE PROCEDURE name @a type, ... AS SELECT ...: SqlServer.vb hands on the name, the parameters' types and
+-- the SELECT with @a as $1, ...; the procedure becomes a function name(type, ...) returning that SELECT's rows,
+-- whose columns are read from the SELECT made a view with each parameter a typed NULL. EXEC name x, y (and a
+-- batch of the name alone) runs as SELECT * FROM name(x, y).
+CREATE OR REPLACE FUNCTION tsql_procedure(name text, types text[], body text) RETURNS void LANGUAGE plpgsql AS $$
+DECLARE v text := body; cols text; args text := array_to_string(types, ', ');
+BEGIN
+  FOR i IN REVERSE coalesce(array_length(types, 1), 0) .. 1 LOOP
+    v := regexp_replace(v, '\$' || i || '(?![0-9])', '(NULL::' || types[i] || ')', 'g');
+  END LOOP;
+  EXECUTE 'CREATE TEMP VIEW tsql_procedure_rows AS ' || v;
+  SELECT string_agg(quote_ident(attname) || ' ' || format_type(atttypid, atttypmod), ', ' ORDER BY attnum) INTO cols
+    FROM pg_attribute WHERE attrelid = 'pg_temp.tsql_procedure_rows'::regclass AND attnum > 0;
+  DROP VIEW pg_temp.tsql_procedure_rows;
+  EXECUTE 'DROP FUNCTION IF EXISTS ' || name || '(' || args || ')';
+  EXECUTE 'CREATE FUNCTION ' || name || '(' || args || ') RETURNS TABLE (' || cols || ') LANGUAGE sql STABLE AS ' || quote_literal(body);
+END $$;
+
 -- the spelling that CREATE TABLE, ALTER TABLE ... ADD or CREATE VIEW gave each column, and under col '' the
 -- table (PostgreSQL keeps names in lower case): SqlServer.vb writes it, and names result columns as SQL
 -- Server would by it

@@ -1,0 +1,127 @@
+Imports System.Reflection
+
+' The stored procedures of the program's database scripts, run as the program runs them: EXEC name with
+' ? parameters (Stock Take), EXEC name with its arguments written in (costing a stock item) and a
+' command of the procedure's name alone (Machine Management).
+<Collection("Helpdesk")>
+Public Class StoredProcedures
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' Clicks a navigation item of a group that the trial's licence hides, as Session.Open clicks a shown one.
+    Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        Dim link = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(g) g.Caption = group).ItemLinks.Single(Function(l) l.Caption = item)
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' A cabinet (910100) of two made-in sides (910101, 500 x 400, cut from a 2000 x 1000 board 910103
+    ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (910102, 4 or 6 by
+    ' range); each part has its own bill-of-materials line, as the stock screens write them.
+    Private Sub Cabinet()
+        If CInt(Sql("SELECT COUNT(*) AS N FROM s3BILLOFMATERIALS WHERE bSTOCKID = ?", 910100).Fields("N").Value) > 0 Then Return
+        For Each d In {({910100, "CAB-1", "True"}), ({910101, "SIDE-1", "True"}), ({910102, "HINGE-1", "False"}), ({910103, "BOARD-OAK", "False"})}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", d(0), d(0), d(1), d(1), d(2))
+        Next
+        For Each b In {({910140, 910100, 910101, 2}), ({910141, 910100, 910102, 1}), ({910142, 910101, 910101, 1}), ({910143, 910102, 910102, 1})}
+            Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", b(0), b(1), b(2), b(3))
+        Next
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, 910101, 500, 400, 18, 910110)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, 910103, 2000, 1000, 18, 910110)
+        Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, 910103)
+        For Each c In {({910170, 910103, 30}), ({910171, 910103, 50}), ({910172, 910102, 4}), ({910173, 910102, 6})}
+            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
+        Next
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, 910100)
+    End Sub
+
+    ' Stock Take lists what each location holds (EXEC s3GETSTOCKTAKE ?, ?), publishes it as a take and
+    ' loads that take back by its name and date (EXEC s3RETURNSTOCKTAKE1 ?, ?).
+    <Fact>
+    Public Sub StockTakeListsPublishesAndLoadsATake()
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 910001, "MAIN", 1, "A", "2")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
+        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
+        Dim f = Session.Find(Of frmStockTake)(Open("Stock & M.R.P", "Stock Take"))
+        f.tbName.Text = "Year end"
+        f.cbTakeType.SelectedItem = "Stock"
+        f.cbLocations.SelectedItem = "MAIN"
+        Dim said = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btList.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(said))
+        Dim listed = DirectCast(f.dgvStockList.DataSource, DataTable)
+        Assert.Equal(1, listed.Rows.Count)
+        Assert.Equal("DOOR-1", CStr(listed.Rows(0)("Our Code")))
+        Assert.Equal("Oak", CStr(listed.Rows(0)("Colour")))
+        Assert.Equal(5, CInt(listed.Rows(0)(9)))   ' expected
+        Assert.Equal(910001, CInt(listed.Rows(0)(11)))   ' location
+        Assert.Equal(910004, CInt(listed.Rows(0)(12)))   ' its level at the location
+
+        s.Boxes.Run(Sub() f.bPublish.PerformClick())
+        Assert.Equal("Successfully published stock take", s.Boxes.Said.Last())
+        Dim takeId = CInt(listed.Rows(0)(14))
+        Assert.Equal("Year end", CStr(Sql("SELECT sTAKENAME FROM s3STOCKTAKE WHERE SYSID = ?", takeId).Fields("sTAKENAME").Value))
+
+        f.dtLoadDate.Value = Today
+        f.dtFromDate.Value = Today
+        s.Boxes.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbLoadName, {EventArgs.Empty}))
+        Assert.Equal({"Year end"}, f.tbLoadName.Items.Cast(Of String)())
+        f.tbLoadName.SelectedIndex = 0
+        s.Boxes.Run(Sub() f.btLoad.PerformClick())
+        Dim row = f.dgvStockList.Rows(0)
+        Assert.Equal(1, f.dgvStockList.Rows.Count)
+        Assert.Equal("DOOR-1", CStr(row.Cells("Our Code").Value))
+        Assert.Equal(5, CInt(row.Cells(6).Value))   ' expected
+        Assert.True(IsDBNull(row.Cells(7).Value))   ' not counted yet
+        Assert.Equal(910001, CInt(row.Cells(9).Value))   ' location
+        Assert.Equal(910002, CInt(row.Cells(10).Value))   ' colour
+        Assert.Equal("M", CStr(row.Cells(11).Value))
+        Assert.Equal(910003, CInt(row.Cells(12).Value))   ' stock item
+        Assert.Equal(CInt(Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
+    End Sub
+
+    ' Costing a stock item adds, for each colour, the cost of each made-in part cut from its board in
+    ' that colour (exec [agGETMADEIN...] part, colour) and of each bought-in part by its ranges
+    ' (exec [agGETRANGE...] part): average, best or worst.
+    <Fact>
+    Public Sub CostingAddsThePartsCostsByColour()
+        Cabinet()
+        Dim page = Open("Stock & M.R.P", "Stock Records")
+        Dim f = Session.Find(Of frmStockRecords)(page)
+        Dim cost = Function(type As String) As Double
+                       s.Boxes.Run(Sub() f.getCosting2("910100", type))
+                       Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
+                       Assert.Equal(type, CStr(r.Fields("sCOSTTYPE").Value))
+                       Return CDbl(r.Fields("sCOST").Value)
+                   End Function
+        ' sides: 500 x 400 of a 2000 x 1000 board, a tenth of its cost, twice; hinge: its range's cost
+        Assert.Equal(2 * 4.0 + 5, cost("Average"))
+        Assert.Equal(2 * 3.0 + 4, cost("Best"))
+        Assert.Equal(2 * 5.0 + 6, cost("Worst"))
+    End Sub
+
+    ' Machine Management works out a machine's daily parts from its weekly capacity and the average
+    ' number of parts in a product's bill of materials (the command "s3SPAVGPARTS").
+    <Fact>
+    Public Sub MachineManagementCalculatesDailyPartsFromTheAverageParts()
+        Cabinet()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Manufacturing", "Machine Management"))
+        f.TxtCapacity.Text = "10"
+        s.Boxes.Run(Sub() f.BtnCalculate.PerformClick())
+        Assert.Equal("3", f.TxtPPU.Text)
+        Assert.Equal("6", f.txtMon.Text)   ' 10 x 3 over 5 days
+    End Sub
+End Class
