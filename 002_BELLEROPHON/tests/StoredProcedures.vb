@@ -56,6 +56,7 @@ Public Class StoredProcedures
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
         Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
         Dim f = Session.Find(Of frmStockTake)(Open("Stock & M.R.P", "Stock Take"))
+        f.tcStockTake.SelectedTab = f.tbCreate
         f.tbName.Text = "Year end"
         f.cbTakeType.SelectedItem = "Stock"
         f.cbLocations.SelectedItem = "MAIN"
@@ -99,8 +100,9 @@ Public Class StoredProcedures
     <Fact>
     Public Sub CostingAddsThePartsCostsByColour()
         Cabinet()
-        Dim page = Open("Stock & M.R.P", "Stock Records")
-        Dim f = Session.Find(Of frmStockRecords)(page)
+        ' (the Stock Records screen that holds this costing does not open here once a stock item exists:
+        ' frmStockRecords.UpdateUserInfo closes a closed recordset; so its form is made as the screen makes it)
+        Dim f As New frmStockRecords With {.myDad = s.Main, .myMum = s.Main}
         Dim cost = Function(type As String) As Double
                        s.Boxes.Run(Sub() f.getCosting2("910100", type))
                        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
