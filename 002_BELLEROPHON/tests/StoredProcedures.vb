@@ -94,6 +94,21 @@ Public Class StoredProcedures
         Assert.Equal(CInt(Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
     End Sub
 
+    ' Goods In lists the lines of the orders a delivery note brings in (EXEC s3GETGRN ? on an ADODB command).
+    <Fact>
+    Public Sub GoodsInListsTheDeliveryNotesOrderLines()
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME) VALUES (?, ?, ?)", 920001, 5001, 1)
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            920002, 5001, "HG-35", "Soft close hinge", 10, 4, "7001", s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
+        Dim f = Session.Find(Of frmGoodsIn)(Open("Goods In", "Delivery Notes"))
+        f.tbGRNID.Text = "920004"
+        s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
+        Assert.Equal(1, f.lvUpdate.Items.Count)
+        Dim line = f.lvUpdate.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(i) i.Text).ToList()
+        Assert.Equal({"5001", "HG-35", "Soft close hinge", "10", "4", "920002", "7001", "System Administrator"}, line.Take(8))
+    End Sub
+
     ' Costing a stock item adds, for each colour, the cost of each made-in part cut from its board in
     ' that colour (exec [agGETMADEIN...] part, colour) and of each bought-in part by its ranges
     ' (exec [agGETRANGE...] part): average, best or worst.
