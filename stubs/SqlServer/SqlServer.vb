@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft SQL Server, the part that the ADODB stand-in (stubs/ADODB) and the
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
-' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
+' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC and CREATE PROCEDURE, CONVERT, date part
 ' names, T-SQL type names and DDL, AS 'alias', alias = x, a bare LIMIT, '' and a time alone as a
 ' datetime column's value), binds values, gives SQL Server's native error numbers, and names
 ' result columns as SQL Server would (PostgreSQL gives them in lower case).
@@ -75,6 +75,8 @@ Namespace SqlServerStandIn
         ' A leading USE db switches conn to that database.
         Public Shared Function Command(conn As NpgsqlConnection, sql As String, values As IList, timeout As Integer) As NpgsqlCommand
             Dim db As String = Nothing
+            ' a batch of a procedure's name alone runs it, as EXEC name does
+            If Regex.IsMatch(sql, "^\s*[\w.\[\]]+[\s;]*$") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO)\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
             Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
@@ -197,8 +199,6 @@ Namespace SqlServerStandIn
                 useDb = use.Groups(1).Value.Trim(""""c).ToLowerInvariant()
                 s = s.Substring(use.Length)
             End If
-            ' a batch of a procedure's name alone runs it, as EXEC name does; a procedure is a function of its rows
-            If Regex.IsMatch(s, "^\s*[\w.""]+[\s;]*$") AndAlso Not Regex.IsMatch(s, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE)\b", RegexOptions.IgnoreCase) Then s = "EXEC " & s
             s = Regex.Replace(s, "^\s*EXEC(UTE)?\s+([\w.""]+)\s*(.*?)[\s;]*$", "SELECT * FROM $2($3)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "\bINSERT\s+(?!INTO\b)(?=[\w.""]+\s*(\(|VALUES\b|SELECT\b))", "INSERT INTO ", Opt)
             s = Regex.Replace(s, "\bDELETE\s+(?!FROM\b)(?=[\w.""]+\s*(WHERE\b|;|$))", "DELETE FROM ", Opt)
