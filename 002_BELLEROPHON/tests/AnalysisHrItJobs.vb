@@ -95,9 +95,19 @@ Public MustInherit Class AnalysisHrItSteps
             id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
     End Sub
 
-    Protected Sub Note(ByVal text As String)
-        IO.File.AppendAllText("/tmp/analysis-explore.txt", text & vbLf)
+    ' Twelve monthly periods of this year and of last year, as the period set-up writes them into
+    ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it).
+    Protected Sub AddPeriods(ByVal table As String, ByVal firstId As Integer)
+        If CInt(Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
+        For Each y In {Today.Year - 1, Today.Year}
+            For m = 1 To 12
+                Dim start = New Date(y, m, 1)
+                Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
+                    firstId + (y - Today.Year + 1) * 12 + m, y.ToString(), m, start.ToString("MM/dd/yyyy H:mm"), start.AddMonths(1).AddMinutes(-1).ToString("MM/dd/yyyy H:mm"))
+            Next
+        Next
     End Sub
+
 
 End Class
 
@@ -158,10 +168,10 @@ Public Class AnalysisHrItJobs
     ' entered and the job is listed; a call with no customer is refused.
     <Fact>
     Public Sub LogLogsACall()
-        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 910001, "Telephone")
-        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 910002, "BRK", "Breakage")
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 910003, 501, "Bloggs Kitchens", "")
-        AddStaff(910004, "Carol", "Service", 1, True)
+        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 921003, 501, "Bloggs Kitchens", "")
+        AddStaff(921004, "Carol", "Service", 1, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         Assert.Equal({"Start a New Job?"}, Says(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
         Dim jobNo = f.txtJobNo.Text
@@ -175,8 +185,8 @@ Public Class AnalysisHrItJobs
         Dim said = Says(Sub() f.btnSave.PerformClick())
         Assert.Equal("The Job has been Saved.", said.First())
         Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
-        Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "910004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
-        IO.File.AppendAllText("/tmp/analysis-explore.txt", "log said " & String.Join(" / ", said) & " rows " & f.lviewData.Items.Count & " " & f.lblRecCount.Text & vbLf)
+        Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
     End Sub
 
     ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
@@ -204,7 +214,6 @@ Public Class AnalysisHrItJobs
         f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REINSTALL"), True)
         f.txtNotes.Text = "Will not boot"
         Dim said = Says(Sub() f.btnSave.PerformClick())
-        IO.File.AppendAllText("/tmp/analysis-explore.txt", "it said " & String.Join(" / ", said) & vbLf)
         Dim rs = Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
         Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
         Assert.Equal("Job No " & CStr(rs.Fields(0).Value) & " was Saved.", said(1))
@@ -243,23 +252,100 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
     End Sub
 
+    ' HelpDesk Scheduler shows the day's jobs not yet completed, today's first: who asked, the
+    ' system and the priority.
     <Fact>
-    Public Sub Explore()
-        For Each gi In {"Analysis|Intake Analysis", "Analysis|Sales Analysis", "Analysis|Geographical Analysis", "Analysis|Performance Targets", "Analysis|Analysis Relationships",
-                        "Customer Services|Log", "Customer Services|Log Maintenance", "Customer Services|Log Management", "HR & Training|HR",
-                        "I.T.|HelpDesk", "I.T.|HelpDesk Maintenance", "I.T.|HelpDesk Management"}
-            Dim p = gi.Split("|"c)
-            Dim n = s.Boxes.Said.Count
-            Dim err = ""
-            Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-            Try
-                page = Open(p(0), p(1))
-            Catch ex As Exception
-                err = If(ex.InnerException, ex).ToString()
-            End Try
-            IO.File.AppendAllText("/tmp/analysis-explore.txt", gi & " -> " & If(page?.Text, "") & " said [" & String.Join(" / ", s.Boxes.Said.Skip(n)) & "] " & err & vbLf)
-        Next
+    Public Sub HelpDeskSchedulerShowsTodaysJobs()
+        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 922001, "STOCK")
+        Dim due = Today.ToString("MM/dd/yyyy")
+        ' as HelpDesk saves a job: the priority's id in hPRIORITY and hDAYSTOCOMP
+        Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
+            "VALUES (?, '09:00', ?, 1, 922001, 1, ?, 2, 2, 1, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = 'OPEN'), 1, 1, ?, '09:00')", 922002, due, due, due)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
+        Dim f = Session.Find(Of frmITSched)(page)
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
+        Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
     End Sub
+
+    ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
+    <Fact>
+    Public Sub AnalysisRelationshipsListsTheDivisions()
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960001, "R", "RETAIL")
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960002, "C", "COMMERCIAL")
+        Dim f = Session.Find(Of frmRelate)(OpenFresh("Analysis", "Analysis Relationships", "Analysis Relationships"))
+        Dim divisions = f.dgvDiv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("DIVISION").Value)).ToList()
+        Assert.Contains("RETAIL", divisions)
+        Assert.Contains("COMMERCIAL", divisions)
+    End Sub
+
+    ' Geographical Analysis opens its screen, which holds nothing more (frmMapAnal has no controls).
+    <Fact>
+    Public Sub GeographicalAnalysisOpens()
+        ' (the program keeps this tab for the session: once closed it does not open again)
+        Dim page = Open("Analysis", "Geographical Analysis")
+        Assert.Equal("Geographical Analysis", page.Text)
+        Dim f = Session.Find(Of frmMapAnal)(page)
+        Assert.NotNull(f)
+        Assert.Same(s.Main, f.myDad)
+    End Sub
+
+    ' Performance Targets spreads a target over the periods and saves it for a member of staff; a
+    ' target with no name is refused.
+    <Fact>
+    Public Sub PerformanceTargetsSavesAnIndividualsTarget()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        ' a member of staff who is a user, in a division, as Staff/Users saves them
+        Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", 970100, "SID", "", "True", 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, DIVISION, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            970101, 970100, "SID", "Sid", "Seller", 1, "RETAIL", "True", "True", "False", "")
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        Assert.Equal(Today.Year.ToString(), f.cbFinYear.Text)
+        Assert.Equal({"You need to enter a target name"}, Says(Sub() f.SimpleButton1.PerformClick()))
+        f.txtTarName.Text = "Spring push"
+        f.TextEdit1.Text = "1000"
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Equal({" "}.Concat(Enumerable.Range(1, 12).Select(Function(i) "Period " & i)).Concat({"Total"}),
+                     f.gridViewPeriods.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.FieldName))
+        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
+        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
+        Assert.Equal({"100", "1000"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
+        Run(Sub() f.cbType.Text = "Individual")
+        Run(Sub() f.cbSub.Text = "Sid Seller")
+        Assert.Empty(Says(Sub() f.SimpleButton2.PerformClick()))
+        Dim rs = Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
+        Dim rows As New List(Of String)
+        Do While Not rs.EOF
+            rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(k) CStr(rs.Fields(k).Value))))
+            rs.MoveNext()
+        Loop
+        Dim y = Today.Year.ToString()
+        Assert.Equal({"1|60|600|970101|RETAIL|" & y, "2|40|400|970101|RETAIL|" & y, "3|0|0|970101|RETAIL|" & y}, rows)
+    End Sub
+
+    ' Intake Analysis, once the financial periods are set up as its message asks, opens on the
+    ' current period with last year's dates beside it and no message; Generate Totals sums the
+    ' divisions set up in Report Admin (none yet: nothing to sum, no error). Printing finds no
+    ' printer on this machine and says so.
+    <Fact>
+    Public Sub IntakeAnalysisOpensOnTheCurrentPeriod()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
+        Dim f = Session.Find(Of frmIntakeAnalysis)(page)
+        Dim m = Today.Month.ToString()
+        Assert.Equal({Today.Year.ToString(), m, m}, {f.cbFinYear.Text, f.cbPerFrom.Text, f.cbPerTo.Text})
+        Dim first = New Date(Today.Year, Today.Month, 1)
+        Dim dates = "Dates: " & first.ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy")
+        Assert.Equal(dates & vbCrLf & "LY Dates: " & first.AddYears(-1).ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).AddYears(-1).ToString("dd/MM/yyyy"), f.LabelControl4.Text.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Equal("0", f.txtGrandTotFin.Text)
+        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() Run(Sub() f.SimpleButton2.PerformClick()))
+        Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(If(ex.InnerException, ex))
+    End Sub
+
 End Class
 
 ' HR & Training works the staff roles of the C.R.M. (frmCustRole), whose tables only the C.R.M.
@@ -272,53 +358,24 @@ Public Class HrJobs
         MyBase.New(s, out)
     End Sub
 
+    ' HR opens each screen of its ribbon (staff, maintenance, scheduling, correspondence,
+    ' overview) without a message; the staff screen lists the staff, and the schedule's pages load
+    ' as they are chosen.
     <Fact>
-    Public Sub ExploreHR()
+    Public Sub HROpensItsScreens()
         AddStaff(950001, "Harriet", "Resources", 1, False)
-        AddStaff(950002, "Peter", "Payroll", 1, False)
         Dim hr = Session.Find(Of frmHRMain)(OpenFresh("HR & Training", "HR", "HR"))
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
-            Dim said As List(Of String) = Nothing
-            Dim err = ""
-            Try
-                said = Says(Sub() b.PerformClick())
-            Catch ex As Exception
-                err = ex.ToString()
-            End Try
-            Note("HR " & b.Caption & " -> " & hr.tbMain.SelectedTabPage?.Text & " said [" & String.Join(" / ", If(said, New List(Of String))) & "] " & err)
+            Assert.Empty(Says(Sub() b.PerformClick()))
         Next
+        Assert.Equal({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).Skip(hr.tbMain.TabPages.Count - 5))
         Dim cal = Session.Find(Of frmHRCalendar)(hr)
-        Note("cal rows " & cal.gridViewStaff.RowCount)
-        Try
-            Dim staff = Session.Find(Of frmHRStaff)(hr)
-            Run(Sub() hr.barbttnStaff.PerformClick())
-            Dim chain = ""
-            Dim c As Control = cal.bttnStaffView
-            While c IsNot Nothing
-                chain &= c.GetType().Name & ":" & c.Name & ":" & c.Visible & " > "
-                c = c.Parent
-            End While
-            Note("chain " & chain & " enabled " & cal.bttnStaffView.Enabled & " canselect " & cal.bttnStaffView.CanSelect)
-            Run(Sub() cal.gridViewStaff.FocusedRowHandle = 0)
-            Note("focused " & cal.gridViewStaff.FocusedRowHandle & " tabs " & staff.tabStaff.TabPages.Count & " mum " & (cal.myMum Is staff) & " row0 " & String.Join(",", cal.gridViewStaff.GetDataRow(0).ItemArray))
-            Note("view said " & String.Join(" / ", Says(Sub() cal.bttnStaffView.PerformClick())) & " tab " & staff.tabStaff.SelectedTabPage.Text & " tabs " & staff.tabStaff.TabPages.Count)
-            Dim det = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
-            Note("print1 " & String.Join(" / ", Says(Sub() det.bttnInsert.PerformClick())) & " " & det.bttnInsert.Text)
-            Note("print2 " & String.Join(" / ", Says(Sub() det.bttnInsert.PerformClick())) & " " & det.bttnInsert.Text)
-            Run(Sub() cal.gridViewStaff.FocusedRowHandle = 1)
-            Note("dbl said " & String.Join(" / ", Says(Sub() Invoke(cal.gridStaff, "OnDoubleClick", EventArgs.Empty))) & " tab " & staff.tabStaff.SelectedTabPage.Text & " n=" & staff.tabStaff.TabPages.Count)
-        Catch ex As Exception
-            Note("staff err " & ex.ToString())
-        End Try
-        Try
-            Dim sched = Session.Find(Of frmHRSched)(hr)
-            For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
-                Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
-                Note("sched page " & pg.Name & " said " & String.Join(" / ", Says(Sub() tc.SelectedTabPage = pg)))
-            Next
-        Catch ex As Exception
-            Note("sched err " & ex.ToString())
-        End Try
+        Assert.Contains("Harriet Resources", Enumerable.Range(0, cal.gridViewStaff.RowCount).Select(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name"))))
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
+            Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
+            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+        Next
     End Sub
 
 End Class
