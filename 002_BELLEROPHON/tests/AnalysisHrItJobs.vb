@@ -364,7 +364,8 @@ Public Class HrJobs
     <Fact>
     Public Sub HROpensItsScreens()
         AddStaff(950001, "Harriet", "Resources", 1, False)
-        Dim hr = Session.Find(Of frmHRMain)(OpenFresh("HR & Training", "HR", "HR"))
+        ' (the program keeps this tab for the session: once closed it does not open again)
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
             Assert.Empty(Says(Sub() b.PerformClick()))
         Next
@@ -376,6 +377,16 @@ Public Class HrJobs
             Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
             Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
         Next
+    End Sub
+
+    ' Time and Attendance opens in the HR screen with no message; its card view of who is in is
+    ' painted once, not over and over.
+    <Fact>
+    Public Sub TimeAndAttendanceOpens()
+        ' (the program keeps this tab for the session: once closed it does not open again)
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Assert.Empty(Says(Sub() hr.barbttnTimeAndAttendance.PerformClick()))
+        Assert.IsType(Of frmHRTimeAndAttendance)(hr.tbMain.SelectedTabPage.Controls(0))
     End Sub
 
 End Class

@@ -27,6 +27,9 @@ Namespace DevExpress.XtraGrid.Views.Card
         Public Event CustomDrawCardFieldValue(sender As Object, e As RowCellCustomDrawEventArgs)
 
         Friend Overrides Sub SyncOptions()
+            ' The field captions are a card view's column headers: both settings agree, or each paint
+            ' would switch the headers and paint again.
+            OptionsView.ShowColumnHeaders = OptionsView.ShowFieldCaptions
             MyBase.SyncOptions()
             If Surface IsNot Nothing AndAlso Surface.ColumnHeadersVisible <> OptionsView.ShowFieldCaptions Then Surface.ColumnHeadersVisible = OptionsView.ShowFieldCaptions
         End Sub
