@@ -6,6 +6,7 @@ Imports Xunit.Abstractions
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
 ' The steps the job tests share: opening a link, answering the boxes, entering what a user enters.
 Public MustInherit Class AnalysisHrItSteps
+    Implements IDisposable
     Protected ReadOnly s As Session
     Private ReadOnly out As ITestOutputHelper
 
@@ -82,10 +83,32 @@ Public MustInherit Class AnalysisHrItSteps
         Return s.Boxes.Said.Skip(n).ToList()
     End Function
 
-    ' A member of staff as Staff/Users saves one, in a department.
-    Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean)
-        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+    ' Departments and customers a test adds are taken out again when it ends: the Help Desk's
+    ' screens of the same session list every department and count every customer.
+    Private ReadOnly added As New List(Of String())
+
+    Protected Sub AddDepartment(ByVal id As Integer, ByVal name As String)
+        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
+        added.Add({"s3STAFFDEPARTMENTS", id.ToString()})
+    End Sub
+
+    Protected Sub AddCustomer(ByVal id As Integer, ByVal no As Integer, ByVal name As String)
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", id, no, name, "")
+        added.Add({"s3CUSTOMER", id.ToString()})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each a In added
+            Sql("DELETE FROM " & a(0) & " WHERE SYSID = ?", a(1))
+        Next
+    End Sub
+
+    ' A member of staff as Staff/Users saves one, in a department, with a user of the same id when
+    ' asked (the jobs alert the user a job is given to).
+    Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
+        If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, If(user, CObj(id), DBNull.Value), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
     End Sub
 
     ' A Customer Services call as the Log saves it.
@@ -170,8 +193,8 @@ Public Class AnalysisHrItJobs
     Public Sub LogLogsACall()
         Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
         Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 921003, 501, "Bloggs Kitchens", "")
-        AddStaff(921004, "Carol", "Service", 1, True)
+        AddCustomer(921003, 501, "Bloggs Kitchens")
+        AddStaff(921004, "Carol", "Service", 1, True, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         Assert.Equal({"Start a New Job?"}, Says(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
         Dim jobNo = f.txtJobNo.Text
@@ -193,8 +216,8 @@ Public Class AnalysisHrItJobs
     ' with its ticked task; a job with a blank box is refused.
     <Fact>
     Public Sub ITHelpDeskLogsAJob()
-        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 920001, "I.T.", "True")
-        AddStaff(920002, "Ian", "Tech", 920001, False)
+        AddDepartment(920001, "I.T.")
+        AddStaff(920002, "Ian", "Tech", 920001, False, True)
         Sql("INSERT INTO s3ITHELPDESKSYSTEMTYPE (SYSID, hSYSTEMTYPE) VALUES (?, ?)", 920003, "LAPTOP")
         Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
         Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
@@ -224,8 +247,8 @@ Public Class AnalysisHrItJobs
     ' not completed.
     <Fact>
     Public Sub LogManagementCountsEachPersonsCalls()
-        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 930001, "SALES OFFICE", "True")
-        AddStaff(930002, "Sally", "Office", 930001, True)
+        AddDepartment(930001, "SALES OFFICE")
+        AddStaff(930002, "Sally", "Office", 930001, True, True)
         Dim due = New Date(Today.Year, Today.Month, 1)
         AddCall(930003, 930002, "OPEN", due)
         AddCall(930004, 930002, "COMPLETED", due)
@@ -239,8 +262,8 @@ Public Class AnalysisHrItJobs
     ' completed.
     <Fact>
     Public Sub HelpDeskManagementCountsEachPersonsJobs()
-        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 940001, "I.T.", "True")
-        AddStaff(940002, "Tina", "Support", 940001, False)
+        AddDepartment(940001, "I.T.")
+        AddStaff(940002, "Tina", "Support", 940001, False, True)
         Dim due = New Date(Today.Year, Today.Month, 1).ToString("MM/dd/yyyy")
         For Each j In {({"940003", "OPEN"}), ({"940004", "COMPLETED"})}
             Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
