@@ -243,6 +243,32 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"LAPTOP", "PAYROLL", "FAULT", "HIGH", "OPEN", "Will not boot", "920002", "REINSTALL"}, Enumerable.Range(1, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
+    ' HelpDesk's "..." beside the priority rates a job: the five answers give its importance,
+    ' urgency and rating, and the word for it.
+    <Fact>
+    Public Sub HelpDeskRatesAJobsPriority()
+        Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
+        Run(Sub() f.btnNew.PerformClick())
+        Dim rated As String() = Nothing
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim u = Application.OpenForms.OfType(Of frmUrgent)().FirstOrDefault(Function(x) x.Visible)
+                               If u Is Nothing OrElse rated IsNot Nothing Then Return
+                               For Each c In {u.ComboBox1, u.ComboBox2, u.ComboBox3, u.ComboBox4, u.ComboBox5}
+                                   c.SelectedIndex = 2
+                               Next
+                               rated = {u.lJI.Text, u.lJU.Text, u.lJR.Text, u.Label16.Text}
+                               u.Close()
+                           End Sub
+        t.Start()
+        Try
+            Run(Sub() f.btnPriority.PerformClick())
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal({"9/25", "6/10", "60%", "Urgent"}, rated)
+    End Sub
+
     ' Log Management counts each Sales Office member's calls due this month: all, completed and
     ' not completed.
     <Fact>
