@@ -83,8 +83,8 @@ Public MustInherit Class AnalysisHrItSteps
         Return s.Boxes.Said.Skip(n).ToList()
     End Function
 
-    ' Departments and customers a test adds are taken out again when it ends: the Help Desk's
-    ' screens of the same session list every department and count every customer.
+    ' Departments, customers, outlets and orders a test adds are taken out again when it ends: the
+    ' other jobs' screens of the same session list every department and count every customer.
     Private ReadOnly added As New List(Of String())
 
     Protected Sub AddDepartment(ByVal id As Integer, ByVal name As String)
@@ -95,6 +95,11 @@ Public MustInherit Class AnalysisHrItSteps
     Protected Sub AddCustomer(ByVal id As Integer, ByVal no As Integer, ByVal name As String)
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", id, no, name, "")
         added.Add({"s3CUSTOMER", id.ToString()})
+    End Sub
+
+    Protected Sub Insert(ByVal table As String, ByVal columns As String, ParamArray values() As Object)
+        Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
+        added.Add({table, values(0).ToString()})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -316,6 +321,30 @@ Public Class AnalysisHrItJobs
         Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
         Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
         Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
+    End Sub
+
+    ' Sales Analysis charts the orders of each period of the year, for all the sales outlets
+    ' set up, and shows the figures under the chart when asked.
+    <Fact>
+    Public Sub SalesAnalysisChartsThePeriods()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Insert("s3SALESOUTLETS", "SYSID, NAME", 923001, "North Shop")
+        Insert("s3SALESOUTLETS", "SYSID, NAME", 923002, "South Shop")
+        ' an order taken today at the North Shop, as Sales Orders saves its order and its order info
+        Insert("s3ORDERS", "SYSID, ORDDATE, SALESOUTLET", 923003, Today.ToString("MM/dd/yyyy"), 923001)
+        Insert("s3ORDERINFO", "SYSID, sORDERID", 923004, 923003)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = Open("Analysis", "Sales Analysis")))
+        Dim f = Session.Find(Of frmSalesAnalysis)(page)
+        Dim outlets = f.lvSalesOutlets.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToList()
+        Assert.Contains("North Shop", outlets)
+        Assert.Contains("South Shop", outlets)
+        f.cbData.Checked = True
+        f.cbYear.Text = Today.Year.ToString()
+        Assert.Empty(Says(Sub() f.btRefresh.PerformClick()))
+        Dim rows = DirectCast(f.dgvData.DataSource, DataSet).Tables(f.dgvData.DataMember).Rows.Cast(Of DataRow)().ToList()
+        Assert.Equal(Enumerable.Range(1, 12).Select(Function(m) If(m = Today.Month, "1", "0")), rows.Select(Function(r) CStr(r("ORDERS0"))))
+        Assert.All(rows, Sub(r) Assert.Equal(Today.Year.ToString(), CStr(r("pYEAR"))))
     End Sub
 
     ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
