@@ -221,7 +221,7 @@ GO
 CREATE TABLE [dbo].[agMACHINES] (
   [CapFri] float NULL, [CapMon] float NULL, [CapSat] float NULL, [CapSun] float NULL, [CapThur] float NULL,
   [CapTue] float NULL, [CapWed] float NULL, [sALERTFLAG] bit NULL, [sALERTLIMIT] float NULL,
-  [sCAPACITY] float NULL, [sGROUPID] int NULL, [sMNAME] nvarchar(255) NULL, [sSYSMACHINES] int NULL,
+  [sCAPACITY] bit NULL, [sGROUPID] int NULL, [sMNAME] nvarchar(255) NULL, [sSYSMACHINES] int NULL,
   [sUSEWEEKEND] bit NULL, [sweekcapacity] float NULL)
 GO
 CREATE TABLE [dbo].[agMATERIALTEXTURES] (

@@ -1,0 +1,86 @@
+Imports System.Reflection
+
+' Jobs of the Manufacturing group (see ../shared/notes/jobs.md), each opened by clicking its link as
+' a user does; the trial hides the group, so the link is clicked on the navigation bar itself.
+<Collection("Helpdesk")>
+Public Class ManufacturingJobs
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    Private Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
+        Dim rs = Sql(text, values)
+        Dim l As New List(Of String)
+        While Not rs.EOF
+            l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(i) Convert.ToString(rs.Fields(i).Value).Trim())))
+            rs.MoveNext()
+        End While
+        Return l
+    End Function
+
+    ' Clicks a Manufacturing link afresh (its tab, if open, is closed first).
+    Private Function Open(ByVal item As String, Optional ByVal tab As String = Nothing) As DevExpress.XtraTab.XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = If(tab, item)).ToList()
+            p.Dispose()
+        Next
+        Dim link = s.Main.nbManufacturing.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
+        Dim click = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() click.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
+    Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
+        Dim done = False
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If f Is Nothing OrElse done Then Return
+                                   done = True
+                                   work(f)
+                               End Sub
+        timer.Start()
+        Try
+            s.Boxes.Run(stepToRun)
+        Finally
+            timer.Stop()
+        End Try
+        Assert.True(done, GetType(T).Name & " did not show")
+    End Sub
+
+    ' Machine Management adds machine groups and machines through its pop-up, as a user does; a
+    ' group with no name is refused.
+    <Fact>
+    Public Sub MachineManagementAddsGroupsAndMachines()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        Dim add = Sub(button As DevExpress.XtraEditors.SimpleButton, name As String, group As String)
+                      WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
+                                                          Sub(d)
+                                                              d.TxtGroup.Text = name
+                                                              If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
+                                                              d.BtnAddGroup.PerformClick()
+                                                              If d.Visible Then d.BtnCancel.PerformClick()
+                                                          End Sub)
+                  End Sub
+        Dim n = s.Boxes.Said.Count
+        add(f.BtnAddGroup, "", Nothing)
+        Assert.Equal({"Assign the group a name by typing in the box"}, s.Boxes.Said.Skip(n))
+        add(f.BtnAddGroup, "Saws", Nothing)
+        add(f.BtnAddGroup, "Edgers", Nothing)
+        Assert.Equal(2, f.GVGroup.RowCount)
+        add(f.BtnAddMac, "Saw 1", "Saws")
+        add(f.BtnAddMac, "Edger 1", "Edgers")
+        Assert.Equal(2, f.GVMachines.RowCount)
+        Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
+    End Sub
+End Class
