@@ -6,8 +6,23 @@ Imports System.Reflection
 Public Class ManufacturingJobs
     Private ReadOnly s As HelpdeskSession
 
+    Private Shared seeded As frmBellerophon
+
+    ' What Machine Management writes for a machine group (the default one) and its two machines,
+    ' once a session.
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
+        If seeded Is s.Main Then Return
+        seeded = s.Main
+        ' The full edition loads the order status and progress codes at login (SetCnstValues); the
+        ' Helpdesk edition, whose menu has no Manufacturing, does not: load them as the full one does.
+        GetType(frmBellerophon).GetMethod("SetCnstValues", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.Main, Nothing)
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
+            900201, "Cutting", "True", "Fewest jobs", 1000)
+        For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
+            Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
+                "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
+        Next
     End Sub
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
@@ -75,12 +90,13 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         add(f.BtnAddGroup, "", Nothing)
         Assert.Equal({"Assign the group a name by typing in the box"}, s.Boxes.Said.Skip(n))
+        Dim groups = f.GVGroup.RowCount, machines = f.GVMachines.RowCount
         add(f.BtnAddGroup, "Saws", Nothing)
         add(f.BtnAddGroup, "Edgers", Nothing)
-        Assert.Equal(2, f.GVGroup.RowCount)
+        Assert.Equal(groups + 2, f.GVGroup.RowCount)
         add(f.BtnAddMac, "Saw 1", "Saws")
         add(f.BtnAddMac, "Edger 1", "Edgers")
-        Assert.Equal(2, f.GVMachines.RowCount)
+        Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 End Class

@@ -104,11 +104,16 @@ Namespace DevExpress.XtraEditors
             OnEditValueChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             mProps.RaiseEditValueChanged(Me, EventArgs.Empty)
+            OnEditValueChangedRaised()
             Return True
         End Function
 
         ' Called after the value changed, before EditValueChanged is raised.
         Protected Overridable Sub OnEditValueChanged()
+        End Sub
+
+        ' Called after EditValueChanged is raised.
+        Protected Overridable Sub OnEditValueChangedRaised()
         End Sub
 
         ' Writes the value into Inner.

@@ -49,11 +49,12 @@ Namespace DevExpress.XtraEditors
                     Dim i = Combo.SelectedIndex
                     If i >= 0 Then SetEditValue(ValueAt(i), False)
                 End If
+                CheckIndexChanged()
             End If
-            CheckIndexChanged()
         End Sub
 
-        Protected Overrides Sub OnEditValueChanged()
+        ' SelectedIndexChanged follows EditValueChanged.
+        Protected Overrides Sub OnEditValueChangedRaised()
             CheckIndexChanged()
         End Sub
 
