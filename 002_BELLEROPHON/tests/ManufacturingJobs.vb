@@ -23,6 +23,26 @@ Public Class ManufacturingJobs
             Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
+        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three
+        ' live orders of that unit as Sales Orders writes them: a normal and a service order on
+        ' order, and a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            900331, 900331, "BU600", "Base unit 600", "Base unit 600mm", 900321, "True")
+        For Each o In {New Object() {900341, "1", "2", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
+            Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                o(0), 900301, 1, Today.ToString("MM/dd/yyyy"), 3, o(2), o(3), o(4))
+            Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
+                o(0), o(0), 900311, Today.AddDays(14).ToString("MM/dd/yyyy"), Today.AddDays(14).ToString("MM/dd/yyyy"))
+            Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
+        Next
+        For Each b In {New Object() {900351, 3}, New Object() {900352, 0}}
+            Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                b(0), 900212, 900311, 900331, 2, b(1), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, 900361, 1, "False")
+        Next
     End Sub
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
@@ -98,5 +118,40 @@ Public Class ManufacturingJobs
         add(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
+    End Sub
+
+    ' Orders Awaiting Processing lists the live normal and service orders not yet processed.
+    <Fact>
+    Public Sub OrdersAwaitingProcessingListsLiveOrders()
+        Dim f = Session.Find(Of frmmanuViewOrders)(Open("Orders Awaiting Processing"))
+        Assert.Equal("1 Normal Orders", f.lbOrders.Text)
+        Assert.Equal("1 Service Orders", f.lbService.Text)
+        Assert.Equal({"Acme Kitchens", "SO900341", "White", "LEG-1"}, {1, 3, 4, 5}.Select(Function(i) f.lvOrders.Items(0).SubItems(i).Text))
+        Assert.Equal("SO900342", f.lvService.Items(0).SubItems(3).Text)
+    End Sub
+
+    ' Factory Orders lists the batched live order due within the dates asked for.
+    <Fact>
+    Public Sub FactoryOrdersListsTheBatchedOrder()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmFactOrders2)(Open("Factory Orders"))
+        Assert.Equal(" Orders (0)", f.lblOrderCount.Text)
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
+        Assert.Equal("SO900343", f.lviewFactOrders.Items(0).Text)
+    End Sub
+
+    ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
+    <Fact>
+    Public Sub BatchScheduleShowsTheMachinesBatch()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmBatchSched)(Open("Batch Schedule"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Beam Saw", f.MachineRefreshDropdown.Text)
+        Assert.Equal(1, f.lbBatchShed.Items.Count)
+        Assert.Equal({"900361", "White", "4", "2", "2", "Cutting"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
+        Assert.Equal("Total Parts : 4", f.lTot.Text)
     End Sub
 End Class

@@ -164,6 +164,12 @@ Namespace SqlServerStandIn
                 End If
             Loop
             Dim s = Regex.Replace(sb.ToString(), "\bN(?=\x01)", "", Opt)
+            ' DECLARE @v type SELECT @v = COALESCE(@v + sep, '') + x FROM ... SELECT f(@v): f of the x joined by sep
+            Dim lst = Regex.Match(s, "^\s*DECLARE\s+@(\w+)\s+(\w+(\s*\(\s*\d+\s*\))?)\s+SELECT\s+@\1\s*=\s*COALESCE\s*\(\s*@\1\s*\+\s*(\x01\d+\x02)\s*,\s*\x01\d+\x02\s*\)\s*\+\s*(.+?)\s+(FROM\s+.+)\s+SELECT\s+(.+?)[\s;]*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If lst.Success Then
+                Dim joined = "CAST((SELECT string_agg(v, " & lst.Groups(4).Value & ") FROM (SELECT " & lst.Groups(5).Value & " AS v " & lst.Groups(6).Value & ") tsql_list) AS " & lst.Groups(2).Value & ")"
+                s = "SELECT " & Regex.Replace(lst.Groups(7).Value, "@" & lst.Groups(1).Value & "\b", Function(m) joined, RegexOptions.IgnoreCase)
+            End If
             ' x AS 'name' names a column as x AS [name] does; a bare LIMIT is a column (T-SQL has no such word)
             s = Regex.Replace(s, "\bAS\s+\x01(\d+)\x02", Function(m)
                                                              Dim a = lits(CInt(m.Groups(1).Value))
