@@ -154,4 +154,53 @@ Public Class ManufacturingJobs
         Assert.Equal({"900361", "White", "4", "2", "2", "Cutting"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
         Assert.Equal("Total Parts : 4", f.lTot.Text)
     End Sub
+
+    ' Process Planning opens on the default machine group and ranks the colours waiting to be cut.
+    <Fact>
+    Public Sub ProcessPlanningRanksTheColoursToCut()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Cutting", f.groupcombo.Text)
+        Assert.Equal({"White", "100.00"}, {1, 2}.Select(Function(i) f.lvColorRank.Items(0).SubItems(i).Text))
+    End Sub
+
+    ' New Process Planning opens on the default machine group with the colour ranking.
+    <Fact>
+    Public Sub NewProcessPlanningRanksTheColoursToCut()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmManuProcessPlan)(Open("New Process Planning", "Process Planning"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Cutting", f.groupcombo.Text)
+        Assert.Equal(1, f.gvColRank.RowCount)
+        Assert.Equal("White", CStr(f.gvColRank.GetRowCellValue(0, "cNAME")))
+        Assert.Equal(100.0, CDbl(f.gvColRank.GetRowCellValue(0, "RANK")))
+    End Sub
+
+    ' Machine Lists and Machine Queues show the first machine's list of parts still to process.
+    <Theory>
+    <InlineData("Machine Lists")>
+    <InlineData("Machine Queues")>
+    Public Sub MachineListsShowTheMachinesParts(ByVal item As String)
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmMachines)(Open(item))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Beam Saw", f.machineDropDown.Text)
+        Assert.Equal("2 parts remaining on list", f.lRemain.Text)
+        Assert.Equal(1, f.GridView2.RowCount)
+        Assert.Equal(item = "Machine Lists", f.PanelControl3.Visible)
+    End Sub
+
+    ' Batch Lists shows a queue per machine of the default group, with the Beam Saw's batch.
+    <Fact>
+    Public Sub BatchListsShowEachMachinesBatches()
+        Dim n = s.Boxes.Said.Count
+        Dim page = Open("Batch Lists", "Batch Queues")
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim queues = Session.Find(Of frmBatchQueue)(page).pMain.Controls.OfType(Of frmBatchQueues)().ToList()
+        Assert.Equal(2, queues.Count)
+        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Count > 0)
+        Assert.Equal("900361", beam.lbBatchShed.Items(0).SubItems(1).Text)
+        Assert.Equal("Parts : 4", beam.lTot.Text)
+    End Sub
 End Class
