@@ -39,9 +39,13 @@ Public Class ManufacturingJobs
             Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
             Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
         Next
-        For Each b In {New Object() {900351, 3}, New Object() {900352, 0}}
+        ' (A second batch, on the Panel Saw, is all cut.)
+        For Each b In {New Object() {900351, 900212, 2, 3, 900361}, New Object() {900352, 900212, 2, 0, 900361}, New Object() {900353, 900211, 3, 3, 900362}}
             Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                b(0), 900212, 900311, 900331, 2, b(1), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, 900361, 1, "False")
+                b(0), b(1), 900311, 900331, b(2), b(3), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, b(4), 1, "False")
+        Next
+        For Each b In {900361, 900362}
+            Sql("INSERT INTO s3ORDERBATCH (ORDERID, BATCHNO, QTY, CHECKIN) VALUES (?, ?, ?, ?)", 900343, b, 1, 0)
         Next
     End Sub
 
@@ -199,8 +203,33 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim queues = Session.Find(Of frmBatchQueue)(page).pMain.Controls.OfType(Of frmBatchQueues)().ToList()
         Assert.Equal(2, queues.Count)
-        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Count > 0)
+        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = "900361"))
         Assert.Equal("900361", beam.lbBatchShed.Items(0).SubItems(1).Text)
         Assert.Equal("Parts : 4", beam.lTot.Text)
+    End Sub
+
+    ' Quality Control lists the batches whose parts are all cut, none of them checked yet.
+    <Fact>
+    Public Sub QualityControlListsCutBatches()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(1, f.gvBatches.RowCount)
+        Assert.Equal({"900362", "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
+    End Sub
+
+    ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
+    <Fact>
+    Public Sub MissingPartsListsTheWeeksMissingParts()
+        ' (as its Send writes a part sent back as damaged)
+        Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900311, 900331, 1, 900361, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
+        Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
+        Assert.Equal(1, f.lvMissing.Items.Count)
+        Assert.Equal("White", f.lvMissing.Items(0).Text)
+        Assert.Equal({"1", "System Administrator", "Damaged", "900361"}, {3, 7, 9, 10}.Select(Function(i) f.lvMissing.Items(0).SubItems(i).Text))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.tbSend.PerformClick())
+        Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
     End Sub
 End Class
