@@ -232,4 +232,26 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.tbSend.PerformClick())
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
     End Sub
+
+    ' Factory Orders Shop Floor lists the batched live order due within the dates asked for.
+    <Fact>
+    Public Sub FactoryOrdersShopFloorListsTheBatchedOrder()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
+    End Sub
+
+    ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
+    <Fact>
+    Public Sub VeneersListsTheLiveOrders()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
+    End Sub
 End Class
