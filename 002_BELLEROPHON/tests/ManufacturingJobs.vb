@@ -254,4 +254,24 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
     End Sub
+
+    ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
+    ' for that many labels; a scan without the quantity is a wrong barcode.
+    <Fact>
+    Public Sub MultiLabelsPrintsTheScannedPartsLabels()
+        ' the unit in White, as Stock Records keeps it
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900371, 900331, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT) VALUES (?, ?, ?, ?)", 900372, 900331, 900371, 5)
+        Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
+        Dim scan = Sub(text As String)
+                       f.tbItemCode.Text = text
+                       s.Boxes.Run(Sub() f.GetType().GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbItemCode, {New KeyPressEventArgs(ChrW(13))}))
+                   End Sub
+        ' (This machine has no printer: the print that follows fails into the screen's "Wrong Barcode".)
+        scan("900372|2")
+        Assert.Equal({"BU600", "Base unit 600mm", "White", "2"}, {f.lProductCode.Text, f.tbDescription.Text, f.lCodeColour.Text, f.lQTY.Text})
+        Dim n = s.Boxes.Said.Count
+        scan("900372")
+        Assert.Equal({"Wrong Barcode"}, s.Boxes.Said.Skip(n))
+    End Sub
 End Class
