@@ -1,8 +1,8 @@
 ' Stand-in for Microsoft SQL Server, the part that the ADODB stand-in (stubs/ADODB) and the
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
-' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC, CONVERT, date part
-' names, T-SQL type names and DDL, AS 'alias', alias = x, a bare LIMIT, '' and a time alone as a
+' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC and CREATE PROCEDURE, CONVERT, date part
+' names, T-SQL type names and DDL, AS 'alias', ORDER BY 'alias', alias = x, a bare LIMIT, '' and a time alone as a
 ' datetime column's value), binds values, gives SQL Server's native error numbers, and names
 ' result columns as SQL Server would (PostgreSQL gives them in lower case).
 Imports System.Globalization
@@ -75,6 +75,8 @@ Namespace SqlServerStandIn
         ' A leading USE db switches conn to that database.
         Public Shared Function Command(conn As NpgsqlConnection, sql As String, values As IList, timeout As Integer) As NpgsqlCommand
             Dim db As String = Nothing
+            ' a batch of a procedure's name alone runs it, as EXEC name does
+            If Regex.IsMatch(sql, "^\s*[\w.\[\]]+[\s;]*$") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO)\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
             Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
@@ -175,6 +177,11 @@ Namespace SqlServerStandIn
                                                              Dim a = lits(CInt(m.Groups(1).Value))
                                                              Return If(a(0) = "'"c, "AS " & Ident(a.Substring(1, a.Length - 2).Replace("''", "'")), m.Value)
                                                          End Function, Opt)
+            ' ORDER BY 'name' sorts by the select-list column so named, as SQL Server takes it (PostgreSQL refuses a constant there)
+            s = Regex.Replace(s, "(?<=\bORDER\s+BY\s+([^;()]*,\s*)?)\x01(\d+)\x02(?=\s*(ASC\b|DESC\b)?\s*([,);]|$))", Function(m)
+                                                                                                                   Dim a = lits(CInt(m.Groups(2).Value)), id = Ident(a.Substring(1, a.Length - 2).Replace("''", "'"))
+                                                                                                                   Return If(a(0) = "'"c AndAlso Regex.IsMatch(s, "\bAS\s+" & Regex.Escape(id) & "(?!\w)", Opt), id, m.Value)
+                                                                                                               End Function, Opt)
             s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
             ' name = x in a select list -> x AS name
             Dim eqs = Regex.Matches(s, "(?<=[\s,])(""[^""]*""|\w+)\s*=(?![=<>])", Opt)
@@ -203,8 +210,6 @@ Namespace SqlServerStandIn
                 useDb = use.Groups(1).Value.Trim(""""c).ToLowerInvariant()
                 s = s.Substring(use.Length)
             End If
-            ' a batch of a procedure's name alone runs it, as EXEC name does; a procedure is a function of its rows
-            If Regex.IsMatch(s, "^\s*[\w.""]+[\s;]*$") AndAlso Not Regex.IsMatch(s, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE)\b", RegexOptions.IgnoreCase) Then s = "EXEC " & s
             s = Regex.Replace(s, "^\s*EXEC(UTE)?\s+([\w.""]+)\s*(.*?)[\s;]*$", "SELECT * FROM $2($3)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "\bINSERT\s+(?!INTO\b)(?=[\w.""]+\s*(\(|VALUES\b|SELECT\b))", "INSERT INTO ", Opt)
             s = Regex.Replace(s, "\bDELETE\s+(?!FROM\b)(?=[\w.""]+\s*(WHERE\b|;|$))", "DELETE FROM ", Opt)
