@@ -23,15 +23,19 @@ Public Class ManufacturingJobs
             Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
-        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three
-        ' live orders of that unit as Sales Orders writes them: a normal and a service order on
-        ' order, and a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
+        ' The machines make units (Machine Management's product types). A customer, a colour and a
+        ' made-in unit (as Stock and Customers enter them), then three live orders of that unit as
+        ' Sales Orders writes them: a normal one past its amend period, a service one on order, and
+        ' a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
+        For Each m In {900211, 900212}
+            Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
+        Next
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900331, 900331, "BU600", "Base unit 600", "Base unit 600mm", 900321, "True")
-        For Each o In {New Object() {900341, "1", "2", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
+        For Each o In {New Object() {900341, "1", "3", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
             Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
                 o(0), 900301, 1, Today.ToString("MM/dd/yyyy"), 3, o(2), o(3), o(4))
             Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
@@ -97,8 +101,8 @@ Public Class ManufacturingJobs
         Assert.True(done, GetType(T).Name & " did not show")
     End Sub
 
-    ' Machine Management adds machine groups and machines through its pop-up, as a user does; a
-    ' group with no name is refused.
+    ' Machine Management adds machine groups and machines through its pop-up, as a user does, and a
+    ' product type the machine makes; a group with no name is refused.
     <Fact>
     Public Sub MachineManagementAddsGroupsAndMachines()
         Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
@@ -121,6 +125,13 @@ Public Class ManufacturingJobs
         add(f.BtnAddMac, "Saw 1", "Saws")
         add(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
+        Dim types = f.GVProdType.RowCount
+        WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
+                                        Sub(d)
+                                            d.cboxType.SelectedValue = "1"
+                                            d.BtnAdd.PerformClick()
+                                        End Sub)
+        Assert.Equal(types + 1, f.GVProdType.RowCount)
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 
@@ -134,17 +145,17 @@ Public Class ManufacturingJobs
         Assert.Equal("SO900342", f.lvService.Items(0).SubItems(3).Text)
     End Sub
 
-    ' Factory Orders lists the batched live order due within the dates asked for.
+    ' Factory Orders lists the live orders past their amend period due within the dates asked for.
     <Fact>
-    Public Sub FactoryOrdersListsTheBatchedOrder()
+    Public Sub FactoryOrdersListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmFactOrders2)(Open("Factory Orders"))
         Assert.Equal(" Orders (0)", f.lblOrderCount.Text)
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
-        Assert.Equal("SO900343", f.lviewFactOrders.Items(0).Text)
+        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
+        Assert.Equal({"SO900341", "SO900343"}, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t))
     End Sub
 
     ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
@@ -233,15 +244,15 @@ Public Class ManufacturingJobs
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
     End Sub
 
-    ' Factory Orders Shop Floor lists the batched live order due within the dates asked for.
+    ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for.
     <Fact>
-    Public Sub FactoryOrdersShopFloorListsTheBatchedOrder()
+    Public Sub FactoryOrdersShopFloorListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
+        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
@@ -252,7 +263,7 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (1)", f.lblOrderCount.Text)
+        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
@@ -273,5 +284,19 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         scan("900372")
         Assert.Equal({"Wrong Barcode"}, s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' New Process List lists the normal live orders of the group's product types, due within the
+    ' weeks to pull, that are past their amend period and not yet processed.
+    <Fact>
+    Public Sub NewProcessListListsTheOrdersToProcess()
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Cutting", f.Groupcombo2.Text)
+        ' (it first lists before its week is set, so the list comes with Refresh)
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Assert.Equal(1, f.GVorders.RowCount)
+        Assert.Equal({"Acme Kitchens", "900341", "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
     End Sub
 End Class
