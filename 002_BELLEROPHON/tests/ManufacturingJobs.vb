@@ -299,4 +299,15 @@ Public Class ManufacturingJobs
         Assert.Equal(1, f.GVorders.RowCount)
         Assert.Equal({"Acme Kitchens", "900341", "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
     End Sub
+
+    ' Process Lists lists the normal live orders of the group's product types, due within the
+    ' weeks to pull, that are past their amend period and not yet processed.
+    <Fact>
+    Public Sub ProcessListsListsTheOrdersToProcess()
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        Assert.Equal("Cutting", f.GroupCombo.Text)
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Assert.Equal(1, f.lvOrders.Rows.Count)
+        Assert.Equal({"Acme Kitchens", "900341"}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
+    End Sub
 End Class
