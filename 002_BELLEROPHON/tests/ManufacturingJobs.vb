@@ -310,4 +310,24 @@ Public Class ManufacturingJobs
         Assert.Equal(1, f.lvOrders.Rows.Count)
         Assert.Equal({"Acme Kitchens", "900341"}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
     End Sub
+
+    ' Capacity Forecast's Settings save a query of the product types and order types picked; a
+    ' query still named "New Query" is refused.
+    <Fact>
+    Public Sub CapacityForecastSavesAQuery()
+        Dim f = Session.Find(Of frmCapacityForecastTabs)(Open("Capacity Forecast"))
+        s.Boxes.Run(Sub() f.XtraTabControl2.SelectedTabPage = f.XtraTabPage2)
+        Assert.Equal("Units", CStr(f.GridView2.GetRowCellValue(0, "Name")))
+        f.GridView2.SetRowCellValue(0, "Selection", True)
+        f.ChkNormal.Checked = True
+        Dim n = s.Boxes.Said.Count
+        f.newName.Text = "New Query"
+        s.Boxes.Run(Sub() f.addSelBtn.PerformClick())
+        Assert.StartsWith("The current query name is : New Query,", s.Boxes.Said.Skip(n).Single())
+        Assert.Equal(0, f.GridView1.RowCount)
+        f.newName.Text = "Units on order"
+        s.Boxes.Run(Sub() f.addSelBtn.PerformClick())
+        Assert.Equal(1, f.GridView1.RowCount)
+        Assert.Equal({"Units on order", "Units", "Normal"}, {"Name", "Product Types", "Order Type"}.Select(Function(c) Convert.ToString(f.GridView1.GetRowCellValue(0, c)).Trim()))
+    End Sub
 End Class
