@@ -330,4 +330,26 @@ Public Class ManufacturingJobs
         Assert.Equal(1, f.GridView1.RowCount)
         Assert.Equal({"Units on order", "Units", "Normal"}, {"Name", "Product Types", "Order Type"}.Select(Function(c) Convert.ToString(f.GridView1.GetRowCellValue(0, c)).Trim()))
     End Sub
+
+    ' Worktops' Off Cuts Stock keeps the offcuts added (a worktop and colour picked through its look-ups, and a
+    ' length); a length over 4.1 metres is refused.
+    <Fact>
+    Public Sub WorktopsKeepsTheOffcutsAdded()
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900322, "14", "Worktops")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900332, 900332, "WT3000", "Worktop 3m", 900322, "False")
+        Dim f = Session.Find(Of frmWorktops1)(Open("Worktops"))
+        s.Boxes.Run(Sub() f.TabControl1.SelectedTab = f.TabPage1)
+        Dim add = Sub(length As String)
+                      f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = "900332"
+                      f.tbColor.Text = "White" : f.tbSYSCOL.Text = "900311"
+                      f.tbAddLength.Text = length
+                      s.Boxes.Run(Sub() f.btAdd.PerformClick())
+                  End Sub
+        Dim n = s.Boxes.Said.Count
+        add("5")
+        Assert.Equal({"You are trying to Add a Worktop Length greater than 4.1 metres. This cannot be done!"}, s.Boxes.Said.Skip(n))
+        add("2.4")
+        Assert.Equal(1, s.Boxes.Said.Count - n)
+        Assert.Equal({"2.4", "White", "WT3000"}, {0, 1, 2}.Select(Function(i) f.lvOffCuts.Items(0).SubItems(i).Text))
+    End Sub
 End Class
