@@ -352,4 +352,36 @@ Public Class ManufacturingJobs
         Assert.Equal(1, s.Boxes.Said.Count - n)
         Assert.Equal({"2.4", "White", "WT3000"}, {0, 1, 2}.Select(Function(i) f.lvOffCuts.Items(0).SubItems(i).Text))
     End Sub
+
+    ' New Process List's Explode batches a picked order: the made-in parts of its units' bills of
+    ' materials go into the parts to process, and the order is batched.
+    <Fact>
+    Public Sub NewProcessListExplodesAnOrderIntoItsParts()
+        ' A wall unit made of two panels (as Stock Records keeps them, the panel stocked in White),
+        ' a range, and an overdue normal order of one wall unit in that range.
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900323, "2", "Panels")
+        For Each p In {New Object() {900333, "PN500", "Panel 500", 900323}, New Object() {900334, "WU500", "Wall unit 500", 900321}}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
+        Next
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900333, 900333, 500, 300, 18, 1)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900335, 900334, 900333, 2)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900336, 900333, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900337, 900333, 900336, 0, 0, 0, 0, 0)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900344, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-4", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900344, 900344, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900344, 900344, 1, 1)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900338, "Shaker", "SHK", "True")
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900344, 900344, 900334, 1, 900311, 900338)
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900344")
+        f.GVorders.ClearSelection()
+        f.GVorders.SelectRow(row)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
+        Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"900311|900333|2"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900344))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900344))
+    End Sub
 End Class
