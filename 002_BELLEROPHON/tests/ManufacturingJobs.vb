@@ -23,12 +23,15 @@ Public Class ManufacturingJobs
             Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
-        ' The machines make units (Machine Management's product types). A customer, a colour and a
+        ' The machines make units of panels and doors (Machine Management's product and part types). A customer, a colour and a
         ' made-in unit (as Stock and Customers enter them), then three live orders of that unit as
         ' Sales Orders writes them: a normal one past its amend period, a service one on order, and
         ' a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
         For Each m In {900211, 900212}
             Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
+            For Each t In {"2", "3"}
+                Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
+            Next
         Next
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
@@ -317,8 +320,8 @@ Public Class ManufacturingJobs
     Public Sub CapacityForecastSavesAQuery()
         Dim f = Session.Find(Of frmCapacityForecastTabs)(Open("Capacity Forecast"))
         s.Boxes.Run(Sub() f.XtraTabControl2.SelectedTabPage = f.XtraTabPage2)
-        Assert.Equal("Units", CStr(f.GridView2.GetRowCellValue(0, "Name")))
-        f.GridView2.SetRowCellValue(0, "Selection", True)
+        Dim units = Enumerable.Range(0, f.GridView2.RowCount).Single(Function(i) CStr(f.GridView2.GetRowCellValue(i, "Name")) = "Units")
+        f.GridView2.SetRowCellValue(units, "Selection", True)
         f.ChkNormal.Checked = True
         Dim n = s.Boxes.Said.Count
         f.newName.Text = "New Query"
@@ -383,5 +386,32 @@ Public Class ManufacturingJobs
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
         Assert.Equal({"900311|900333|2"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900344))
         Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900344))
+    End Sub
+
+    ' New Process List sends the parts to process of a colour planned for the day (Process
+    ' Planning's slot) to a machine as a new batch.
+    <Fact>
+    Public Sub NewProcessListSendsThePlannedColourToAMachine()
+        ' A made-in door (as Stock Records keeps it), three of them to process for the batched
+        ' order (as Explode writes them), and White planned in Monday's first slot of the Beam Saw.
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900423, "3", "Doors")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, "DR500", "Door 500", 900423, "True")
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, 500, 700, 18, 1)
+        Sql("INSERT INTO s3ORDERBOM (COLORID, PARTID, QTY, ORDERID, RANGEID) VALUES (?, ?, ?, ?, ?)", 900311, 900433, 3, 900343, 0)
+        Sql("INSERT INTO s3CUTPLAN (SYSID, COLOUR, DAYOFWEEK, PARTCAP, PARTCAPPERC, SAWNO, SLOTNO) VALUES (?, ?, ?, ?, ?, ?, ?)", 900439, 900311, 1, 100, 100, 900212, 1)
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Assert.Equal("Gloss White", f.tbmon1.Text)
+        s.Boxes.Run(Sub() f.cbi1.Checked = True)
+        Dim row = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = "900433")
+        Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(row, "QTY")))
+        f.SawToSendDropDown.SelectedItem = "Panel Saw"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.tbsendtosaw.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim sent = Rows("SELECT SAW, COLOUR, QTY, CUTSTATUS, BATCHNO FROM s3SAWLIST WHERE PART = ?", 900433)
+        Assert.Equal("900211|900311|3|1", String.Join("|", sent.Single().Split("|"c).Take(4)))
+        Assert.Contains("900343|" & sent.Single().Split("|"c)(4), Rows("SELECT ORDERID, BATCHNO FROM s3ORDERBATCH"))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE PARTID = ?", 900433))
     End Sub
 End Class
