@@ -222,14 +222,25 @@ Public Class ManufacturingJobs
         Assert.Equal("Parts : 4", beam.lTot.Text)
     End Sub
 
-    ' Quality Control lists the batches whose parts are all cut, none of them checked yet.
+    ' Quality Control lists the batches whose parts are all cut, none of them checked yet, and
+    ' saves the parts of a ticked batch as accepted.
     <Fact>
-    Public Sub QualityControlListsCutBatches()
+    Public Sub QualityControlAcceptsACutBatchsParts()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1, f.gvBatches.RowCount)
         Assert.Equal({"900362", "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
+        ' Tick the batch, list its parts, tick them, set them Accepted and save.
+        For Each b In {f.BtnSelect, f.BtnRefresh, f.BtnPartsTick}
+            s.Boxes.Run(Sub() b.PerformClick())
+        Next
+        Assert.Equal(1, f.gvParts.RowCount)
+        f.CmStatus.SelectedItem = "Accepted"
+        s.Boxes.Run(Sub() f.btnSetStatus.PerformClick())
+        s.Boxes.Run(Sub() f.BtnPartsSave.PerformClick())
+        Assert.Equal({"The ticked parts status's have been changed."}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"1"}, Rows("SELECT QUALITY FROM s3SAWLIST WHERE SYSID = ?", 900353))
     End Sub
 
     ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
