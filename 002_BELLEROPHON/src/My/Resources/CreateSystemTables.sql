@@ -61,7 +61,7 @@ CREATE TABLE [dbo].[AGDOCEXTENSIONS] (
 GO
 CREATE TABLE [dbo].[agDOCUMENTSTORE] (
   [bCurrentVer] bit NULL, [docCategory] nvarchar(255) NULL, [docType] nvarchar(255) NULL, [iSOVer] int NULL,
-  [linkID] int NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
+  [linkID] nvarchar(255) NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
   [Revision] int NULL, [rNAME] nvarchar(255) NULL, [SYSDOCUMENTSTOREID] int NULL, [uploadDate] datetime NULL,
   [userID] int NULL)
 GO

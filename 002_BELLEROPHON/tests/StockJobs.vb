@@ -1,0 +1,131 @@
+Imports System.Reflection
+Imports DevExpress.XtraNavBar
+
+' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
+' trial's licence gate by clicking its link as a user does, on data the tests enter.
+<Collection("Helpdesk")>
+Public Class StockJobs
+    Private Const Stock As String = "Stock & M.R.P"
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    Private Function Scalar(ByVal text As String, ParamArray values() As Object) As String
+        Return CStr(Sql(text, values).Fields(0).Value)
+    End Function
+
+    ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
+    ' group becomes the active one, as its header's click makes it, and the link is clicked.
+    Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
+            p.Dispose()
+        Next
+        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
+        s.Main.nbcMain.ActiveGroup = g
+        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' What the boxes said while a step ran.
+    Private Function Saying(ByVal stepToRun As Action) As List(Of String)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(stepToRun)
+        Return s.Boxes.Said.Skip(n).ToList()
+    End Function
+
+    ' Stock Types adds a type to its grid and refuses a second one of the same code.
+    <Fact>
+    Public Sub StockTypesAddsATypeAndRefusesADuplicate()
+        Dim f = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        f.txtCode.Text = "BOARD"
+        f.txtDesc.Text = "Boards"
+        Assert.Empty(Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal("Boards", Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
+        Assert.Contains("BOARD", Enumerable.Range(0, f.GridViewStockTypes.RowCount).Select(Function(i) CStr(f.GridViewStockTypes.GetRowCellValue(i, "Type Code"))))
+        f.txtDesc.Text = "Boards again"
+        Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, Saying(Sub() f.btnAddNew.PerformClick()))
+    End Sub
+
+    ' Colours saves a new colour after asking, lists it, and wants every field filled.
+    <Fact>
+    Public Sub ColoursAddsAColour()
+        Dim f = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        f.tbColourName.Text = "Oak"
+        f.tbCode.Text = "OAK"
+        f.tbDescription.Text = "Light oak"
+        f.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, Saying(Sub() f.btAdd.PerformClick()))
+        Assert.Contains("Oak", f.lvColours.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal("OAK", Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ?", "Oak"))
+        f.tbColourName.Text = "Walnut"
+        Assert.Equal({"Make sure all fields are filled corectly."}, Saying(Sub() f.btAdd.PerformClick()))
+    End Sub
+
+    ' Locations adds a location to its list; a blank Bay is refused.
+    <Fact>
+    Public Sub LocationsAddsALocation()
+        Dim f = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        f.tbBase.Text = "WH1"
+        f.tbRow.Text = "1"
+        f.tbRack.Text = "1"
+        f.tbBay.Text = "1"
+        Dim before = f.gvLocs.RowCount
+        Assert.Empty(Saying(Sub() f.btnAddLoc.PerformClick()))
+        Assert.Equal(before + 1, f.gvLocs.RowCount)
+        Assert.Equal((before + 1).ToString & " locations", f.lblLocCount.Text)
+        f.tbBay.Text = ""
+        Assert.Equal({"The Bay value cannot be blank."}, Saying(Sub() f.btnAddLoc.PerformClick()))
+    End Sub
+
+    ' Suppliers saves a new supplier after asking and shows it; a second one of the same code is refused.
+    <Fact>
+    Public Sub SuppliersAddsASupplier()
+        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        s.Boxes.Run(Sub() f.btnReset.PerformClick())
+        f.txtSuppName.Text = "Timber Co"
+        f.txtSuppCode.Text = "TIM01"
+        f.txtAdd1.Text = "1 Mill Lane"
+        Assert.Equal({"Save the New Supplier Details?"}, Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal("Timber Co", Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
+        Assert.Equal("TIM01", f.lblSUPPCODE.Text)
+        Assert.Equal(CStr(s.Main.UserId), Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
+        Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, Saying(Sub() f.btnAddNew.PerformClick()))
+    End Sub
+
+    ' Stock Records adds two items by code, finds the first by its code and copies it to a new code;
+    ' a code that exists already is refused.
+    <Fact>
+    Public Sub StockRecordsAddsFindsAndCopiesItems()
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        For Each code In {"CAB600", "DOOR500"}
+            f.tbNewItem.Text = code
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Saying(Sub() f.btAddNewItem.PerformClick()))
+        Next
+        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
+        f.tbNewItem.Text = "CAB600"
+        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Saying(Sub() f.btAddNewItem.PerformClick()))
+        f.chkUnpublish.Checked = True
+        f.cbFuzzy.Checked = True
+        f.tbCode.Text = "cab"
+        Assert.Empty(Saying(Sub() f.bCodeSearch.PerformClick()))
+        Assert.Equal("1", f.lblResults.Text)
+        Assert.Equal("CAB600", f.lProductCode.Text)
+        f.tbCopytoCode.Text = "CAB601"
+        f.tbCopytoDesc.Text = "Cabinet 601"
+        Dim said = Saying(Sub() f.btCopyCode.PerformClick())
+        Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
+        Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
+    End Sub
+End Class
