@@ -38,6 +38,23 @@ Public Class StockJobs
         Return s.Main.xtcMain.SelectedTabPage
     End Function
 
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Private Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
+    End Sub
+
+    ' Clicks a button as a user does, once it is in view.
+    Private Function Click(ByVal b As Button) As List(Of String)
+        Reveal(b)
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
+        Return Saying(Sub() b.PerformClick())
+    End Function
+
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
         Dim n = s.Boxes.Said.Count
@@ -109,22 +126,24 @@ Public Class StockJobs
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        Assert.Equal("Edit Mode", f.lbMode.Text)
         For Each code In {"CAB600", "DOOR500"}
             f.tbNewItem.Text = code
-            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Saying(Sub() f.btAddNewItem.PerformClick()))
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
         Next
         Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
         f.tbNewItem.Text = "CAB600"
-        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Saying(Sub() f.btAddNewItem.PerformClick()))
+        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Click(f.btAddNewItem))
         f.chkUnpublish.Checked = True
         f.cbFuzzy.Checked = True
         f.tbCode.Text = "cab"
-        Assert.Empty(Saying(Sub() f.bCodeSearch.PerformClick()))
+        Assert.Empty(Click(f.bCodeSearch))
         Assert.Equal("1", f.lblResults.Text)
         Assert.Equal("CAB600", f.lProductCode.Text)
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
-        Dim said = Saying(Sub() f.btCopyCode.PerformClick())
+        Dim said = Click(f.btCopyCode)
         Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
         Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
