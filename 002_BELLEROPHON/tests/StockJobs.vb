@@ -55,6 +55,29 @@ Public Class StockJobs
         Return Saying(Sub() b.PerformClick())
     End Function
 
+    ' A user's click on a check box of the program (the box inside the editor).
+    Private Sub Tick(ByVal c As DevExpress.XtraEditors.CheckEdit)
+        Dim box = c.Controls.OfType(Of CheckBox)().Single()
+        s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty}))
+    End Sub
+
+    ' A published stock item with one range, as Stock Records writes it (its master and description
+    ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
+    Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
+        Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item")
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, 'True')", id + 2, range, range)
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
+        Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
+    End Sub
+
+    ' A user's press of an editor's (first) button.
+    Private Sub Press(ByVal c As DevExpress.XtraEditors.ButtonEdit)
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() press.Invoke(c, {c.Properties.Buttons(0)}))
+    End Sub
+
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
         Dim n = s.Boxes.Said.Count
@@ -146,5 +169,35 @@ Public Class StockJobs
         Dim said = Click(f.btCopyCode)
         Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
         Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
+    End Sub
+
+    ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
+    ' current level, the location's count and the stock transactions follow.
+    <Fact>
+    Public Sub StockBookInOutMovesTheLevels()
+        StockItemWithARange(920000, "SHELF1", "Classic")
+        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
+        f.txtCodeSearch.Text = "SHELF1"
+        Press(f.txtCodeSearch)
+        Assert.Equal(1, f.gvResults.RowCount)
+        Assert.Equal("Classic", CStr(f.gvRangeCol.GetRowCellValue(f.gvRangeCol.FocusedRowHandle, "Range")))
+        Tick(f.chkboxShowLocsForItem)
+        Tick(f.chkboxShowLocsForItem)
+        f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = "BINSHELF1")
+        f.txtQty.Value = 5
+        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Equal("5", f.txtCurr.Text)
+        Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
+        f.txtQty.Value = -2
+        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Equal("3", f.txtCurr.Text)
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 920000))
+        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 920000)
+        Dim moves As New List(Of String)
+        While Not rs.EOF
+            moves.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
+            rs.MoveNext()
+        End While
+        Assert.Equal({"5 BOOK IN", "-2 BOOK OUT"}, moves)
     End Sub
 End Class

@@ -513,7 +513,7 @@ CREATE TABLE [dbo].[agSTOCKSUBTYPES] (
 GO
 CREATE TABLE [dbo].[agSTOCKTRANSACTION] (
   [sysSTOCKTRANSACTION] int NULL, [allocQTYA] int NULL, [allocQTYB] int NULL, [CRID] int NULL,
-  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] int NULL, [MOVETYPE] int NULL,
+  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] nvarchar(255) NULL, [MOVETYPE] int NULL,
   [ordQTYA] int NULL, [ordQTYB] int NULL, [QTY] float NULL, [STOCKID] int NULL, [unAllocQTYA] int NULL,
   [unAllocQTYB] int NULL, [USERID] int NULL)
 GO
