@@ -65,7 +65,8 @@ Public Class StockJobs
     ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
         Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, "T" & code, "Type of " & code)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, 'True')", id + 2, range, range)
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
         Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
@@ -199,5 +200,24 @@ Public Class StockJobs
             rs.MoveNext()
         End While
         Assert.Equal({"5 BOOK IN", "-2 BOOK OUT"}, moves)
+    End Sub
+
+    ' Stock Transactions lists the moves of the last days with their type, range and user; a
+    ' search by user name finds them.
+    <Fact>
+    Public Sub StockTransactionsListsTheMoves()
+        StockItemWithARange(930000, "RAIL1", "Modern")
+        For Each m In {New With {.Id = 930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
+            ' as logTransaction writes a move
+            Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
+                m.Id, 930000, 930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
+        Next
+        Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
+        f.rdSearchBy.SelectedIndex = 3
+        f.txtSearch.Text = "ADMIN"
+        Assert.Empty(Saying(Sub() f.btnReloadGrid.PerformClick()))
+        Dim rows = Enumerable.Range(0, f.GridViewTrans.RowCount).Where(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "PRODUCT CODE")) = "RAIL1").
+            Select(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "MoveType")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Qty")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Range")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "CurrQtyAfter"))).OrderBy(Function(x) x).ToList()
+        Assert.Equal({"BOOK IN 7 Modern 7", "BOOK OUT -4 Modern 3"}, rows)
     End Sub
 End Class
