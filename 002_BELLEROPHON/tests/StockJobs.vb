@@ -65,9 +65,9 @@ Public Class StockJobs
     ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
         Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, "T" & code, "Type of " & code)
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, 'True')", id + 2, range, range)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
         Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
         Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
@@ -78,6 +78,33 @@ Public Class StockJobs
         Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() press.Invoke(c, {c.Properties.Buttons(0)}))
     End Sub
+
+    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
+    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
+                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   name.Text = file
+                                   All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open").PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(All(Of T)(c))
+        Next
+        Return found
+    End Function
 
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
@@ -230,7 +257,7 @@ Public Class StockJobs
         Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 950001, "YARD", 2, "B", "1")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
             950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, 'True', 'True')", 950003, 950003, "PLINTH1", "Plinth")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 950003, 950003, "PLINTH1", "Plinth")
         Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 950004, 950003, 950002)
         Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 950005, 950003, 950002)
         Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 950006, 950003, 950002, 950001)
@@ -259,5 +286,32 @@ Public Class StockJobs
         page.Dispose()
         Sql("DELETE FROM s3STOCKTAKEDETAIL WHERE sTAKEID IN (SELECT SYSID FROM s3STOCKTAKE WHERE sTAKENAME = ?)", "Yard count")
         Sql("DELETE FROM s3STOCKTAKE WHERE sTAKENAME = ?", "Yard count")
+    End Sub
+
+    ' Stock Export writes the published items with their price in each range of the ticked
+    ' catalogues to the file a user names; with no catalogue ticked it asks for one.
+    <Fact>
+    Public Sub StockExportWritesTheItemsToAFile()
+        StockItemWithARange(960000, "WORKTOP1", "Country")
+        Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
+        Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
+        notRequired.Checked = False
+        Assert.Equal({"You must at least tick one Catalogue Type."}, Saying(Sub() f.btnExports.PerformClick()))
+        notRequired.Checked = True
+        ' every published item: not only those in the guide, of any room
+        f.cboxAvail.Checked = False
+        f.cboxKit.Checked = False
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & s.Main.UserId & ".csv")
+        IO.File.Delete(file)
+        Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
+        Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
+        Assert.Contains("Country (960002),", lines(0))
+        Dim col = lines(0).Split(","c).ToList().IndexOf("Country (960002)")
+        Dim item = lines.Single(Function(l) l.StartsWith("WORKTOP1,")).Split(","c)
+        Assert.Equal({"WORKTOP1", "WORKTOP1 item", "Type of WORKTOP1"}, item.Take(3))
+        Assert.Equal("20", item(col))
+        IO.File.Delete(file)
     End Sub
 End Class
