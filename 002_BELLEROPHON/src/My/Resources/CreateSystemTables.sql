@@ -61,7 +61,7 @@ CREATE TABLE [dbo].[AGDOCEXTENSIONS] (
 GO
 CREATE TABLE [dbo].[agDOCUMENTSTORE] (
   [bCurrentVer] bit NULL, [docCategory] nvarchar(255) NULL, [docType] nvarchar(255) NULL, [iSOVer] int NULL,
-  [linkID] int NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
+  [linkID] nvarchar(255) NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
   [Revision] int NULL, [rNAME] nvarchar(255) NULL, [SYSDOCUMENTSTOREID] int NULL, [uploadDate] datetime NULL,
   [userID] int NULL)
 GO
@@ -513,7 +513,7 @@ CREATE TABLE [dbo].[agSTOCKSUBTYPES] (
 GO
 CREATE TABLE [dbo].[agSTOCKTRANSACTION] (
   [sysSTOCKTRANSACTION] int NULL, [allocQTYA] int NULL, [allocQTYB] int NULL, [CRID] int NULL,
-  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] int NULL, [MOVETYPE] int NULL,
+  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] nvarchar(255) NULL, [MOVETYPE] int NULL,
   [ordQTYA] int NULL, [ordQTYB] int NULL, [QTY] float NULL, [STOCKID] int NULL, [unAllocQTYA] int NULL,
   [unAllocQTYB] int NULL, [USERID] int NULL)
 GO
