@@ -122,6 +122,7 @@ Partial Public Class frmBellerophon
 
             Dim frm As frmBellerophon = Me
             nbcMain.ActiveGroup = Nothing
+            SetCnstValues()
 
             s3GBCode.cnstCustStatusOK = s3GBCode.GetID("SYSID", "s3CUSTOMERSTATUS", "STATUS='OK'", frm)
             If s3GBCode.cnstVATNAME = "" Then

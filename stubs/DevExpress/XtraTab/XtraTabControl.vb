@@ -53,7 +53,7 @@ Namespace DevExpress.XtraTab
 
         Private ReadOnly mHeader As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top}
         Private ReadOnly mButtons As New Dictionary(Of XtraTabPage, ToolStripButton)
-        Private mSelected As XtraTabPage, mShowHeader As DefaultBoolean = DefaultBoolean.Default
+        Private mSelected As XtraTabPage, mShowHeader As DefaultBoolean = DefaultBoolean.Default, mInit As Integer
 
         Public Event SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs)
         Public Event SelectedPageChanging(sender As Object, e As TabPageChangingEventArgs)
@@ -100,11 +100,12 @@ Namespace DevExpress.XtraTab
         Private Sub SetSelected(value As XtraTabPage)
             If value IsNot Nothing AndAlso Not (TabPages.Contains(value) AndAlso value.PageVisible) Then Return
             Dim e As New TabPageChangingEventArgs(value)
-            RaiseEvent SelectedPageChanging(Me, e)
+            If mInit = 0 Then RaiseEvent SelectedPageChanging(Me, e)
             If e.Cancel Then Return
             mSelected = value
             PagesChanged()
-            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(value))
+            ' (the designer's set-up, between BeginInit and EndInit, raises no change)
+            If mInit = 0 Then RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(value))
         End Sub
 
         Public Property SelectedTabPageIndex As Integer
@@ -182,8 +183,10 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            mInit += 1
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            mInit -= 1
         End Sub
     End Class
 
