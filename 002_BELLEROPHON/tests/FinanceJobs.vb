@@ -46,11 +46,15 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 910005, "Ivory", "IV", "Ivory")
         Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 910006, "L", "Left")
         Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 910007, "Showroom", "SHOW1", 1)
+        ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
+        ' the standard and zero rates in Currency/VAT Maint.)
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910008, "R", 5, "Reduced Rate", 3, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910009, "E", 0, "Exempt", 4, "False")
     End Sub
 
     Private Sub EnterCustomer(ByVal id As Integer, ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, name, "ACC" & id, s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, id, name, "ACC" & id, "True", s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
         Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, ADDRESS1, POSTCODE, INVOICE, DELIVERY, HEADOFFICE) VALUES (?, ?, ?, ?, ?, ?, ?)",
             id + 1, id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y")
     End Sub
@@ -60,10 +64,10 @@ Public Class FinanceJobs
     Private Function EnterOrder(ByVal id As Integer, ByVal cust As Integer, ByVal progress As Integer, Optional ByVal collection As Boolean = False) As Integer
         EnterStock()
         Dim today = Now.ToString("MM/dd/yyyy")
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, SALESOUTLET, INVOICED) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 910007, "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 910004, 910005)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, SALESOUTLET, INVOICED, LASTUPDATE, LASTUSER, LASTTIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 910007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 910004, 910005, s.Main.UserId, today)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             id + 1, id, 910002, 2, 910004, 910005, 910006, 150, 120)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
@@ -136,21 +140,58 @@ Public Class FinanceJobs
         Assert.Equal("Cannot Add the New Credit Adjustment value as there is already one Assigned to this item.", s.Boxes.Said.Last())
     End Sub
 
+    ' Manage Routes > Add Route: a route named, with a start and an end way point (grid references),
+    ' is saved and listed; a route of no name, and one of the same name, are refused.
     <Fact>
-    Public Sub Explore()
-        For Each gi In {"Finance|Sales Orders", "Finance|Customers", "Finance|Invoices", "Finance|Credit Notes", "Finance|PO Invoicing", "Finance|Purchasing",
-                        "Dispatch|Manage Routes", "Dispatch|Route Schedules", "Dispatch|Assign Orders to Routes", "Dispatch|Factory Order Line Collation",
-                        "Dispatch|Deliveries/To Follows and Collection Notes", "Dispatch|New Factory Order Line Collation", "Dispatch|Dispatch Types"}
-            Dim p = gi.Split("|"c)
-            Dim n = s.Boxes.Said.Count
-            Dim err = ""
-            Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-            Try
-                page = Open(p(0), p(1))
-            Catch ex As Exception
-                err = ex.InnerException?.ToString()
-            End Try
-            Console.WriteLine(gi & " -> " & If(page?.Text, "") & " said [" & String.Join(" / ", s.Boxes.Said.Skip(n)) & "] " & err)
+    Public Sub ManageRoutesAddsARoute()
+        Dim m = Session.Find(Of frmDispManageRoutes)(Open("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim f = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
+        Assert.Equal("You must give this Route a Name.", s.Boxes.Said.Last())
+        f.txtRouteName.Text = "North"
+        f.txtRouteDesc.Text = "Leeds and York"
+        f.cbEnabled.Checked = True
+        For Each p In {"4300043300", "4600045100"}
+            f.txtWayRef.Text = p
+            f.txtWayPointDist.Text = "10"
+            s.Boxes.Run(Sub() f.btnAddPoint.PerformClick())
         Next
+        Assert.Equal(2, f.lviewWayPoints.Items.Count)
+        s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
+        Assert.Equal({"You must give this Route a Name.", "Are you sure you want to Save this Route?", "The Route has been Saved."}, s.Boxes.Said.Skip(n))
+        Assert.Contains("North", f.lviewRoutes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal("2", CStr(Sql("SELECT COUNT(*) FROM s3DISPROUTESWAYPOINTS w JOIN s3DISPROUTES r ON r.SYSID = w.rROUTEID WHERE r.rROUTENAME = ?", "North").Fields(0).Value))
+        f.txtRouteName.Text = "North"
+        s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
+        Assert.Equal("The Route Name you are trying to add already exists.", s.Boxes.Said.Last())
     End Sub
+
+    ' Sales Orders > New Order lists the customer's order of the last days; a double-click (confirmed)
+    ' shows the order with its two lines for amending.
+    <Fact>
+    Public Sub SalesOrdersShowsAnOrderWithItsLines()
+        EnterCustomer(913000, "Cole Homes")
+        Dim ord = EnterOrder(913010, 913000, CInt(s3GBCode.cnstONORDER))
+        Dim m = Session.Find(Of frmSalesOrds)(Open("Finance", "Sales Orders"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
+        Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
+        Assert.Equal({"Live Order", "On Order", "3"}, {CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
+        f.dgOrders.ClearSelection()
+        row.Selected = True
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgOrders, {EventArgs.Empty}))
+        Assert.Equal("SO913010", f.lblORDERNO.Text)
+        Dim lines = f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToList()
+        Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and View/Amend this Order?"}, s.Boxes.Said.Skip(n))
+        Assert.Equal(2, lines.Count)
+        Assert.Contains("|2|BASE600|", lines(0))
+        Assert.Contains("|1|WALL500|", lines(1))
+    End Sub
+
 End Class

@@ -170,6 +170,8 @@ Namespace SqlServerStandIn
                                                              Return If(a(0) = "'"c, "AS " & Ident(a.Substring(1, a.Length - 2).Replace("''", "'")), m.Value)
                                                          End Function, Opt)
             s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
+            ' a number run into a word (SYSID=12AND ...) ends before it, as SQL Server reads it
+            s = Regex.Replace(s, "(?<![\w.""])(\d+(\.\d+)?)(?=[A-Za-z_])", "$1 ")
             ' name = x in a select list -> x AS name
             Dim eqs = Regex.Matches(s, "(?<=[\s,])(""[^""]*""|\w+)\s*=(?![=<>])", Opt)
             For k = eqs.Count - 1 To 0 Step -1
