@@ -23,9 +23,10 @@ Namespace SqlServerStandIn
 
         ' Provider=sqloledb;Data Source=S;Initial Catalog=D;User ID=U;pwd=P: host S (this machine's
         ' names: 127.0.0.1), database D in lower case (none or master: postgres), port $PGPORT or 5432.
-        ' Without a User ID (Integrated Security, Trusted_Connection): role $PGUSER (postgres), $PGPASSWORD.
+        ' Integrated Security / Trusted_Connection (SQL Server then ignores User ID and pwd) or no User ID:
+        ' role $PGUSER (postgres), $PGPASSWORD.
         Public Shared Function ConnectionString(oleDbString As String) As String
-            Dim host = "", db = "", user = "", pwd = "", timeout = ""
+            Dim host = "", db = "", user = "", pwd = "", timeout = "", trusted = False
             For Each part In oleDbString.Split(";"c)
                 Dim i = part.IndexOf("="c)
                 If i < 0 Then Continue For
@@ -43,6 +44,8 @@ Namespace SqlServerStandIn
                         pwd = v
                     Case "connect timeout", "connection timeout", "timeout"
                         timeout = v
+                    Case "integrated security", "trusted_connection"
+                        trusted = {"sspi", "true", "yes"}.Contains(v.ToLowerInvariant())
                 End Select
             Next
             host = Regex.Replace(host, "^tcp:|[\\,].*$", "", RegexOptions.IgnoreCase)
@@ -53,7 +56,7 @@ Namespace SqlServerStandIn
             b.Host = host
             b.Port = CInt(If(Environment.GetEnvironmentVariable("PGPORT"), "5432"))
             b.Database = If(db = "" OrElse db.Equals("master", StringComparison.OrdinalIgnoreCase), "postgres", db.ToLowerInvariant())
-            If user = "" Then
+            If user = "" OrElse trusted Then
                 b.Username = If(Environment.GetEnvironmentVariable("PGUSER"), "postgres")
                 pwd = Environment.GetEnvironmentVariable("PGPASSWORD")
             Else

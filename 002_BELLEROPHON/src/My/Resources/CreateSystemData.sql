@@ -6,7 +6,7 @@ INSERT INTO [dbo].[s3STAFFDEPARTMENTS] ([SYSID], [DEPARTMENT], [DeptEnabled]) VA
 GO
 INSERT INTO [dbo].[s3USER] ([SYSID], [USERNAME], [PASSWORD], [ENABLED], [ACCESSLEVEL], [ADDED], [showhelp]) VALUES
   (1, 'ADMIN', '242A2E3B37', 1, 10, GETDATE(), 0),
-  (2, 'SYSTEM', '', 0, 0, GETDATE(), 0)
+  (2, 'system', '', 0, 0, GETDATE(), 0)
 GO
 INSERT INTO [dbo].[s3STAFF] ([SYSID], [USERid], [STAFFID], [FORENAME], [SURNAME], [DEPARTMENT], [ENABLED], [CANSELL], [EMAIL]) VALUES
   (1, 1, 'ADMIN', 'System', 'Administrator', 1, 1, 0, ''),
@@ -33,7 +33,7 @@ INSERT INTO [dbo].[s3CUSTOMERSTATUS] ([SYSID], [STATUS]) VALUES (1, 'OK')
 GO
 INSERT INTO [dbo].[s3ZCONST] ([NAME], [sVAL]) VALUES ('SYSVATNAME', 'VAT')
 GO
-INSERT INTO [dbo].[s3EXTERNAL] ([SYSID], [eCODE], [eDESCRIPTION], [eVALUE], [eDEFRATE]) VALUES (1, 'S', 'Standard Rate', 20, 1), (2, 'Z', 'Zero Rate', 0, 0)
+INSERT INTO [dbo].[s3EXTERNAL] ([SYSID], [eCODE], [eDESCRIPTION], [eVALUE], [eDEFRATE], [eINDEX]) VALUES (1, 'S', 'Standard Rate', 20, 1, 1), (2, 'Z', 'Zero Rate', 0, 0, 2)
 GO
 INSERT INTO [dbo].[agCURRENCIES] ([SYSCURRENCIES], [sNAME], [sABBR], [sSYMBOL], [rEXCHRATE], [bHOMECURR]) VALUES (1, 'Pound Sterling', 'GBP', N'£', 1, 1)
 GO

@@ -1059,7 +1059,7 @@ CREATE TABLE [dbo].[s3Seed] (
   [sIDDate] datetime NULL, [sIDTime] datetime NULL, [sSeed] int IDENTITY(1000,1) PRIMARY KEY)
 GO
 CREATE TABLE [dbo].[s3SHORTCUTS] (
-  [sysshortcuts] int NULL, [FORMID] int NULL, [FORMNAME] nvarchar(255) NULL, [iCOL] int NULL, [iOrder] int NULL,
+  [sysshortcuts] int NULL, [FORMID] nvarchar(255) NULL, [FORMNAME] nvarchar(255) NULL, [iCOL] int NULL, [iOrder] int NULL,
   [SCICON] int NULL, [SCNAME] nvarchar(255) NULL, [USERID] int NULL)
 GO
 CREATE TABLE [dbo].[s3SOSeed] (

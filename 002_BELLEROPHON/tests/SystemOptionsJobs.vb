@@ -1,0 +1,259 @@
+Imports System.Reflection
+
+' Jobs of the application menu, the welcome page and System Options (mySysMenu), each opened as a
+' user opens it (see ../shared/notes/jobs.md, "Login / main window" and "Security / Admin").
+<Collection("Helpdesk")>
+Public Class SystemOptionsJobs
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    Private Function Count(ByVal text As String, ParamArray values() As Object) As Integer
+        Return CInt(Sql(text, values).Fields(0).Value)
+    End Function
+
+    ' Opens System Options afresh from the application menu (its screens fill their lists when
+    ' opened) and returns the menu.
+    Private Function SysMenu() As mySysMenu
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+    End Function
+
+    ' Clicks a System Options button and returns the screen of type T it opened.
+    Private Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
+        s.Boxes.Run(Sub() item.PerformClick())
+        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
+    End Function
+
+    ' Divisions/Customer Types: a division, then a customer type of that division, as the user
+    ' enters them (once: later calls find them).
+    Private Sub EnterDivisionAndCustomerType(ByVal m As mySysMenu)
+        If Count("SELECT COUNT(*) FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "End User") > 0 Then Return
+        Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        f.txtDivName.Text = "Retail"
+        f.txtDivCode.Text = "RT"
+        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        f.txtCustName.Text = "End User"
+        f.txtCustCode.Text = "EU"
+        f.cboxCustDivision.SelectedItem = "Retail"
+        s.Boxes.Run(Sub() f.btnAddNewCust.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub DivisionsAndCustomerTypesAddsThemAndRefusesADuplicate()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        Assert.Equal("Retail", CStr(f.GridViewDiv.GetRowCellValue(0, "Division")))
+        Assert.Equal("End User", CStr(f.GridViewCusts.GetRowCellValue(0, "Customer Type")))
+        Assert.Equal("RT", CStr(Sql("SELECT DIVISIONCODE FROM s3CUSTOMERTYPES WHERE CODE = ?", "EU").Fields(0).Value))
+        Dim n = s.Boxes.Said.Count
+        f.txtDivName.Text = "Retail"
+        f.txtDivCode.Text = "R2"
+        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        Assert.Equal({"The Division Name you are trying to Add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3STAFFDIVISIONS WHERE DIVISION = ?", "Retail"))
+    End Sub
+
+    ' Staff/Users: a new staff member, then a user for them; the user can then switch in (Switch
+    ' User), is refused a screen their access level does not reach, and the administrator switches back.
+    <Fact>
+    Public Sub StaffAndUsersAddsAStaffMemberAndAUserWhoCanLogIn()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        For Each p In m.xtcSystem.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Staff and Users").ToList()
+            p.Dispose()
+        Next
+        Dim n = s.Boxes.Said.Count
+        Dim f = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() f.btnClear.PerformClick())
+        f.txtForename.Text = "Jane"
+        f.txtSurname.Text = "Doe"
+        f.cboxDivision.SelectedItem = "Retail"
+        f.cboxDept.SelectedItem = "Administration"
+        s.Boxes.Run(Sub() f.btnSaveNewStaff.PerformClick())
+        Assert.Equal("Jane", CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Forename")))
+        s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
+        Assert.Equal("jdoe", f.txtUserName.Text)
+        f.txtPassword.Text = "secret"
+        f.cboxAccess.SelectedItem = "1"
+        f.cboxCustType.SelectedItem = "End User"
+        s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
+        ' (The list opens on the first user, who has no customer type: the program's own cast of it
+        ' fails. The server login the program then adds is SQL Server's CREATE LOGIN, which the
+        ' stand-in does not give: its users all come in through Integrated Security.)
+        Assert.Equal({"Error Populating Users List.", "Are you sure you want to save the new staff member?", "Save the New User Details?",
+                      "Error Adding Login Details to Server. Check Login Details don't already exist in Database.",
+                      "The New User details have been Saved."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("1", CStr(Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
+
+        Dim admin = s.Main.UserId
+        SwitchUser("jdoe", "secret")
+        Assert.Equal("Jane Doe", s.Main.lbluser.Text)
+        n = s.Boxes.Said.Count
+        Assert.Null(SysMenu())
+        Assert.Equal({"Contact your SuperUser or Line Manager."}, s.Boxes.Said.Skip(n))
+        Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "System Options")
+        SwitchUser("ADMIN", "admin")
+        Assert.Equal(admin, s.Main.UserId)
+    End Sub
+
+    ' The application menu's Switch User: the dialog takes the user's name and password.
+    Private Sub SwitchUser(ByVal user As String, ByVal password As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmswitchuser)().FirstOrDefault(Function(x) x.Visible)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.tUser.Text = user
+                               d.tPass.Text = password
+                               d.btnSwitch.PerformClick()
+                               If d.Visible Then d.Close()
+                           End Sub
+        t.Start()
+        s.Boxes.Run(Sub() s.Main.bbiSwitchUser.PerformClick())
+        t.Stop()
+    End Sub
+
+    ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
+    ' query fills the grid.
+    <Fact>
+    Public Sub SqlScriptToolRunsTheTypedScript()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmSQLTool)(m, m.bbiSQLTool)
+        Dim n = s.Boxes.Said.Count
+        f.meSQL.Text = "UPDATE s3STAFFDEPARTMENTS SET DeptEnabled = 1 WHERE DEPARTMENT = 'Administration'"
+        s.Boxes.Run(Sub() f.bbiRunSQL.PerformClick())
+        f.meSQL.Text = "SELECT DEPARTMENT FROM s3STAFFDEPARTMENTS"
+        s.Boxes.Run(Sub() f.bbiRunSQL.PerformClick())
+        Assert.Equal({"Are you sure you want to run the SQL command?", "The SQL command ran successfully. 1 rows were affected.",
+                      "Are you sure you want to run the SQL command?"}, s.Boxes.Said.Skip(n))
+        Assert.Equal("Administration", CStr(f.gvData.GetRowCellValue(0, "DEPARTMENT")))
+        Assert.Equal("1 records.", f.lblRowCount.Text)
+    End Sub
+
+    ' System Keys: activating sends the keys to the activation service, whose stand-in refuses
+    ' them; the trial stays as it was.
+    <Fact>
+    Public Sub SystemKeysActivationIsRefused()
+        StartActivationService()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmSystemModules)(m, m.bbiSysModules)
+        f.txtCompNameKey.Text = "ACME-1234"
+        f.txtSysVerKey.Text = "ABCD-EFGH-IJKL"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnActivate.PerformClick())
+        Assert.Equal({"Are you sure you want to activate the product at this time?",
+                      "The key provided doesn't appear to be legal. Please contact support."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM s3GBDBVARS WHERE iROW = 301"))
+        Assert.True(f.btnActivate.Enabled)
+        Assert.EndsWith("TRIAL VERSION 14 Day(s) Left", s.Main.ribcMain.ApplicationCaption)
+    End Sub
+
+    ' The activation service's stand-in, run in this process unless it already runs on its port.
+    ' The test host reads no program's config file: the program's settings take the values of
+    ' its own app.config (the service's address) as the program does when it runs.
+    Private Shared Sub StartActivationService()
+        Dim settings = GetType(frmBellerophon).Assembly.GetType("BELLEROPHON.Settings")
+        Dim current = settings.GetProperty("Default").GetValue(Nothing)
+        Dim config = Xml.Linq.XDocument.Load(GetType(frmBellerophon).Assembly.Location & ".config")
+        For Each setting In config.Descendants("setting")
+            settings.GetProperty("Item", {GetType(String)}).SetValue(current, setting.Element("value").Value, {setting.Attribute("name").Value})
+        Next
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              Assembly.Load("Activation").EntryPoint.Invoke(Nothing, {New String() {}})
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Threading.Thread.Sleep(500)
+    End Sub
+
+    ' Currency Maint.: a new currency and a new tax rate (a box this edition hides, clicked behind
+    ' that gate) are added; a currency whose abbreviation is in use is refused.
+    <Fact>
+    Public Sub CurrencyMaintAddsACurrencyAndATaxRate()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmCurrency)(m, m.bbiCurr)
+        Dim n = s.Boxes.Said.Count
+        f.txtCurrName.Text = "Euro" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.15"
+        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(1.15, CDbl(Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
+        Assert.Equal(2, f.GridViewCurr.RowCount)
+        f.txtCurrName.Text = "Euro Again" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.2"
+        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        Assert.Equal({"A Currency with the Abbreviation you are trying to add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
+        f.txtVATCode.Text = "L" : f.txtVATValue.Text = "5" : f.txtVATDesc.Text = "Low Rate"
+        s.Boxes.Run(Sub() Click(f.btnAddNewVAT))
+        Assert.Equal(5.0, CDbl(Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
+        Assert.Equal(3, f.GridViewVAT.RowCount)
+    End Sub
+
+    ' Clicks a button that the edition hides, as its Click would.
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' A message in the status bar opens My System Alerts when "system" sent it, and My User
+    ' Interaction when another user did.
+    <Fact>
+    Public Sub StatusBarMessageOpensTheScreenOfItsSender()
+        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?), (?, ?, ?, ?, ?, ?, ?)",
+            910001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False",
+            910002, s.Main.UserId, s.Main.UserId, "Lunch?", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:31:00", "False")
+        s.Boxes.Run(Sub() s.Main.GetType().GetMethod("mTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.Main, {Nothing, EventArgs.Empty}))
+        Dim buttons = s.Main.ribsMain.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item).OfType(Of DevExpress.XtraBars.BarButtonItem)().ToList()
+        Dim sys = buttons.Single(Function(b) b.Id = 910001)
+        Dim user = buttons.Single(Function(b) b.Id = 910002)
+        Assert.Equal("System Alerts: Backup finished...", sys.Caption)
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My System Alerts").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() sys.PerformClick())
+        Assert.Equal("My System Alerts", s.Main.xtcMain.SelectedTabPage.Text)
+        s.Boxes.Run(Sub() user.PerformClick())
+        Assert.Equal("My User Interaction", s.Main.xtcMain.SelectedTabPage.Text)
+    End Sub
+
+    ' The desktop's Show shortcuts shows the user's shortcut tiles (as My Shortcuts saves them), a
+    ' tile opens the screen it names, and Hide shortcuts hides them again; both are kept.
+    <Fact>
+    Public Sub ShortcutsShowOpenAndHide()
+        Sql("INSERT INTO S3SHORTCUTS (SCNAME, SCICON, USERID, FORMID, SYSSHORTCUTS, FORMNAME, iCOL) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            "Customise", 0, s.Main.UserId, "My Customisation", 920001, "frmCustom", System.Drawing.Color.Black.ToArgb())
+        ' (the program's icons came without their images: the collection gets the one the tile shows)
+        If s.Main.ImageCollection.Images.Count = 0 Then s.Main.ImageCollection.AddImage(New System.Drawing.Bitmap(32, 32))
+        Dim shown = Function() CBool(Sql("SELECT SHOWSHORTCUTS FROM S3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields(0).Value)
+        s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
+        s.Boxes.Run(Sub() s.Main.showShortcuts.PerformClick())
+        Assert.True(shown())
+        Assert.True(s.Main.FlowLayoutPanel1.Visible)
+        Dim tile = s.Main.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().Single()
+        Assert.Equal("Customise", tile.Text)
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Customisation").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() Click(tile))
+        Assert.Equal("My Customisation", s.Main.xtcMain.SelectedTabPage.Text)
+        Assert.IsType(Of frmCustom)(s.Main.xtcMain.SelectedTabPage.Controls(0))
+        s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
+        s.Boxes.Run(Sub() s.Main.HideShortcuts.PerformClick())
+        Assert.False(shown())
+        Assert.False(s.Main.FlowLayoutPanel1.Visible)
+    End Sub
+End Class
