@@ -204,8 +204,8 @@ Public Class SystemOptionsJobs
         Assert.Equal(3, f.GridViewVAT.RowCount)
     End Sub
 
-    ' Clicks a button that the edition hides, as its Click would.
-    Private Shared Sub Click(ByVal c As Control)
+    ' Clicks a control as a user does, or one that the edition hides as its Click would.
+    Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
@@ -255,5 +255,88 @@ Public Class SystemOptionsJobs
         s.Boxes.Run(Sub() s.Main.HideShortcuts.PerformClick())
         Assert.False(shown())
         Assert.False(s.Main.FlowLayoutPanel1.Visible)
+    End Sub
+End Class
+
+' The CRM edition's System Options: its CRM group (Task Admin, Task Flow Chart, Events) and the
+' lookups that edition ships.
+<Collection("CRM")>
+Public Class SystemOptionsCrmJobs
+    Private ReadOnly s As CrmSession
+
+    Public Sub New(ByVal s As CrmSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    Private Function SysMenu() As mySysMenu
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+    End Function
+
+    ' A job role for the tasks, as Staff/Users' Job Roles page enters it (once).
+    Private Sub EnterJobRole()
+        If CInt(Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) = 0 Then
+            Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 801, "Sales Lead", "Customer")
+        End If
+    End Sub
+
+    ' Task Admin adds a customer task for a role; a task without a name is refused.
+    <Fact>
+    Public Sub TaskAdminAddsATask()
+        EnterJobRole()
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
+        Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        f.lsbTaskType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.lsbTaskType))
+        f.lsbRoles.SelectedItem = "Sales Lead"
+        f.txtTimeConstraint.Text = "5"
+        f.txtTaskDesc.Text = "Post the brochure"
+        f.ComboBoxEdit1.SelectedItem = "1 Day"
+        f.txtStartDelay.Text = "0"
+        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        f.txtTaskName.Text = "Send brochure"
+        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
+        Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
+        Dim rs = Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
+        Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' Task Flow Chart draws a box for each customer task.
+    <Fact>
+    Public Sub TaskFlowChartShowsTheTasks()
+        EnterJobRole()
+        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours, iRoleID, iChildSuccess, iChildFailure) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            802, "Follow up", "Customer", False, "3", 24, 801, 0, 0)
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiCRMTaskFlowChart.PerformClick())
+        Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
+        Assert.Same(f.XtraTabPage2, f.XtraTabControl1.SelectedTabPage)
+        Dim chart = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
+        Assert.Equal("Flow Chart for CUSTOMER tasks.", chart.LabelControl1.Text)
+        Assert.Contains("Name:FOLLOW UP" & vbLf & "Succ: NO TASK" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
+    End Sub
+
+    ' Events lists the events entered.
+    <Fact>
+    Public Sub EventsListsTheEvents()
+        Sql("INSERT INTO agEvents (sysEventID, sEventName) VALUES (?, ?)", 803, "New customer")
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiCRMEvents.PerformClick())
+        Dim f = Session.Find(Of frmEvents)(m.xtcSystem.SelectedTabPage)
+        Assert.Equal("New customer", CStr(f.GridView1.GetRowCellValue(0, "Event Name")))
     End Sub
 End Class

@@ -56,7 +56,7 @@ Namespace Global.System.Data.OleDb
             If npg Is Nothing Then Throw New InvalidOperationException(use & " requires an open and available Connection. The connection's current state is closed.")
             ' While a reader still streams rows, SQL Server's OLE DB provider runs the next command on another
             ' connection of its own.
-            Dim idle = Function(c As NpgsqlConnection) (c.FullState And ConnectionState.Fetching) = 0
+            Dim idle = Function(c As NpgsqlConnection) (c.FullState And (ConnectionState.Fetching Or ConnectionState.Executing)) = 0
             If idle(npg) Then Return npg
             Dim spare = spares.FirstOrDefault(idle)
             If spare Is Nothing Then
