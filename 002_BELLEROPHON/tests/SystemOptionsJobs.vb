@@ -128,6 +128,29 @@ Public Class SystemOptionsJobs
         t.Stop()
     End Sub
 
+    ' System Alerts (which this edition hides) adds an alert, refuses its code again, and assigns a
+    ' user to it.
+    <Fact>
+    Public Sub SystemAlertsAddsAnAlertAndAssignsAUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmSystemAlerts)(m, m.bbiSysAlerts)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.txtAlertCode.Text = "BK"
+            f.txtAlertDesc.Text = "Backup finished"
+            s.Boxes.Run(Sub() Click(f.btnSaveNew))
+        Next
+        Dim alert = f.lviewSysAlerts.Items.Cast(Of ListViewItem)().Single()
+        Assert.Equal("Backup finished", alert.SubItems(2).Text)
+        alert.Selected = True
+        f.lviewSystemUsers.Items.Cast(Of ListViewItem)().Single(Function(u) u.SubItems(1).Text = "System Administrator").Selected = True
+        s.Boxes.Run(Sub() Click(f.btnAssignUser))
+        Assert.Equal({"Save this System Alert?", "The System Alert has been Saved.", "This Code already Exists. Please Enter another one.",
+                      "Assign this User to the Alert?", "The User was Assigned to the Alert."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERALERTS a JOIN s3SYSTEMALERTS t ON t.SYSID = a.sALERTTYPE WHERE a.sUSERID = ? AND t.sALERTCODE = ?", s.Main.UserId, "BK"))
+        Assert.Equal("System Administrator", f.lviewUsers.Items.Cast(Of ListViewItem)().Single().SubItems(1).Text)
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
@@ -283,6 +306,41 @@ Public Class SystemOptionsCrmJobs
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
+
+    ' Users In Screens lists the users logged in and, for the one picked, the screens they have open
+    ' (the Help Desk edition logs no screens, so this runs in the CRM one).
+    <Fact>
+    Public Sub UsersInScreensListsTheUsersScreens()
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
+        s.Boxes.Run(Sub() m.bbiUserInScreens.PerformClick())
+        Dim f = Session.Find(Of frmUserInScreens)(m.xtcSystem.SelectedTabPage)
+        Assert.Equal("ADMIN", CStr(f.gvUser.GetRowCellValue(0, "User")))
+        f.gvUser.FocusedRowHandle = 0
+        Dim screens = Enumerable.Range(0, f.gvScreen.RowCount).Select(Function(i) CStr(f.gvScreen.GetRowCellValue(i, "Module")) & " > " & CStr(f.gvScreen.GetRowCellValue(i, "Screen"))).ToList()
+        Assert.Contains("System Options > Currency Maint.", screens)
+    End Sub
+
+    ' Lookup Maintenance adds a row to a lookup table of the edition's (Country Codes); a code
+    ' already there is not saved again.
+    <Fact>
+    Public Sub LookupMaintenanceAddsACountryCode()
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
+        Dim f = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
+        f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
+        Dim n = s.Boxes.Said.Count
+        For Each code In {"IE", "UK"}
+            s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code)
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cHOMECODE", False)
+        Next
+        s.Boxes.Run(Sub() f.btnSaveNew.PerformClick())
+        Assert.Equal({"Save the New Table Information?", "Some information was not saved as it already exists within the Table. Please check."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
+        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
+        Assert.Equal(2, f.GridViewTableDetails.RowCount)
+    End Sub
 
     ' A job role for the tasks, as Staff/Users' Job Roles page enters it (once).
     Private Sub EnterJobRole()
