@@ -314,4 +314,35 @@ Public Class StockJobs
         Assert.Equal("20", item(col))
         IO.File.Delete(file)
     End Sub
+
+    ' Supplier Stock Import reads a supplier's file in the layout of its own export: a new code is
+    ' added with its range price and the supplier's code for it; a line naming a supplier that does
+    ' not exist is skipped.
+    <Fact>
+    Public Sub SupplierStockImportAddsTheFilesItems()
+        ' the supplier and range as Suppliers and Ranges write them, and a stock type
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            970001, "IMP01", "Import Supplies", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 970002, "Shaker", "SHK")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 970003, "97", "Doors")
+        Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
+        IO.File.WriteAllLines(file, {head.TrimEnd(","c),
+            "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Shaker,False,,False,",
+            "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Shaker,False,,False,"})
+        Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
+        Assert.Equal({"You haven't selected a Stock File to Import."}, Saying(Sub() f.btnAddProds.PerformClick()))
+        WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
+        Dim said = Saying(Sub() f.btnAddProds.PerformClick())
+        Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
+        Assert.Contains("Codes Added: 1", said.Last())
+        Assert.Contains("Codes Skipped: 1", said.Last())
+        Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
+        Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
+        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 970002))
+        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 970001))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        IO.File.Delete(file)
+    End Sub
 End Class
