@@ -106,6 +106,22 @@ Public Class StockJobs
         Return found
     End Function
 
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
+    Private Function Picking(ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
         Dim n = s.Boxes.Said.Count
@@ -344,5 +360,55 @@ Public Class StockJobs
         Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 970001))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
         IO.File.Delete(file)
+    End Sub
+
+    ' Goods In: a delivery note of a supplier is made, the purchase order it brings is linked to it,
+    ' and its line is booked in: the order line is received, the order closed, and the item's range
+    ' gains the stock it had on order.
+    <Fact>
+    Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
+        StockItemWithARange(980000, "HINGE9", "Standard")
+        ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?)",
+            980010, "HGS", "Hinge Supplies", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            980013, 98, "Kitchen Fitters Ltd", "", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pCUSTNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            980011, 6001, 980010, 980013, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
+            980012, 6001, "HG-9", "Hinge 9", 980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 980004)
+
+        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
+        Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        f.tbSup.Text = "Hinge"
+        Picking(Sub() f.btSupFind.PerformClick())
+        Picking(Sub() f.btRecBy.PerformClick())
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbDispatch.Text = "DN-77"
+        f.tbTime.Text = "09:30:00"
+        Assert.Equal({"Created Note"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        Dim note = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "DN-77")
+        s.Boxes.Run(Sub() note.Selected = True)
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbRelPo.Text = "6001"
+        Picking(Sub() f.btRelPo.PerformClick())
+        Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
+        Assert.Equal("6001", f.lviewItems.Items(0).Text)
+
+        s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
+        Assert.Equal(1, f.lvUpdate.Items.Count)
+        s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
+        Assert.Equal("6", f.tbReq.Text)
+        f.tbQTYREC.Text = "6"
+        Dim no As New MessageBoxes(2)   ' no labels printed
+        no.Run(Sub() f.btUpdate.PerformClick())
+        Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
+        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 980012)))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 980012))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 980011))
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 980004)
+        Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
+        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 980000))
     End Sub
 End Class
