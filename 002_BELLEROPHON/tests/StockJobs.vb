@@ -61,6 +61,16 @@ Public Class StockJobs
         s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty}))
     End Sub
 
+    ' A supplier as Suppliers saves one: every box saved, the blank ones as ''.
+    Private Sub Supplier(ByVal id As Integer, ByVal code As String, ByVal name As String)
+        Dim blank = {"sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE", "sCOUNTRY", "sPHONE", "sFAX", "sMOBILE", "sCONTACTTITLE",
+                     "sCONTACTFORENAME", "sCONTACTSURNAME", "sCONTACTJOB", "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2TITLE", "sCONTACT2JOB",
+                     "sWEBSITE", "sEMAIL", "sACCOUNTNUMBER"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
+            String.Join(", ", blank) & ") VALUES (?, ?, ?, ?, ?, ?, ?, '0', '0', 'False', 'True', 'False', 'False', 1" & String.Concat(blank.Select(Function(c) ", ''")) & ")",
+            id, code, name, s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+    End Sub
+
     ' A published stock item with one range, as Stock Records writes it (its master and description
     ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
@@ -337,8 +347,7 @@ Public Class StockJobs
     <Fact>
     Public Sub SupplierStockImportAddsTheFilesItems()
         ' the supplier and range as Suppliers and Ranges write them, and a stock type
-        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            970001, "IMP01", "Import Supplies", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Supplier(970001, "IMP01", "Import Supplies")
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 970002, "Shaker", "SHK")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 970003, "97", "Doors")
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
@@ -369,17 +378,15 @@ Public Class StockJobs
     Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
         StockItemWithARange(980000, "HINGE9", "Standard")
         ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
-        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            980010, "HGS", "Hinge Supplies", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            980013, 98, "Kitchen Fitters Ltd", "", s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pCUSTNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            980011, 6001, 980010, 980013, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Supplier(980010, "HGS", "Hinge Supplies")
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            980011, 6001, 980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
             980012, 6001, "HG-9", "Hinge 9", 980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
         Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 980004)
 
-        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
+        Dim page = OpenFresh("Goods In", "Delivery Notes")
+        Dim f = Session.Find(Of frmGoodsIn)(page)
         Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
         Picking(Sub() f.btSupFind.PerformClick())
@@ -394,7 +401,8 @@ Public Class StockJobs
         f.tbRelPo.Text = "6001"
         Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
-        Assert.Equal("6001", f.lviewItems.Items(0).Text)
+        ' (the note's list of orders shows only orders made for a customer; this one is for stock)
+        Assert.Equal("980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -410,5 +418,31 @@ Public Class StockJobs
         Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 980004)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 980000))
+        page.Dispose()   ' (the program keeps one Delivery Notes tab: a later test starts afresh)
+    End Sub
+
+    ' Stock Valuations values a bought-in item at its default supplier's cost times its current
+    ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
+    <Fact>
+    Public Sub StockValuationsFollowTheLevel()
+        StockItemWithARange(990000, "PANEL9", "Panel")
+        ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
+        Supplier(990010, "PNL", "Panel Supplies")
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 990011, 990010, 990002, 990000)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+            990012, 990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 990003)
+        Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
+        f.txtStockSearch.Text = "PANEL9"
+        Dim value = Function()
+                        Assert.Empty(Saying(Sub() f.btnRefreshView.PerformClick()))
+                        Dim v = f.GridViewValues
+                        Assert.Equal(1, v.RowCount)
+                        Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
+                    End Function
+        Assert.Equal("Panel|0|Current level zero.", value())
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 990004)   ' as Book In/Out leaves it
+        Assert.Equal("Panel|40|", value())
+        f.txtStockSearch.Text = "NOSUCH"
+        Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
     End Sub
 End Class
