@@ -445,4 +445,19 @@ Public Class StockJobs
         f.txtStockSearch.Text = "NOSUCH"
         Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
     End Sub
+
+    ' Expected/Overdue Deliveries shows, on the day a purchase order is due, its supplier with the
+    ' order (its number and the supplier's reference).
+    <Fact>
+    Public Sub ExpectedDeliveriesShowTodaysOrders()
+        Supplier(985010, "EXP", "Expected Supplies")
+        ' an ordered purchase order due today, as Purchasing leaves it
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            985011, 6101, 985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+        Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
+        Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
+        Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
+        Assert.Equal({"6101 - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+    End Sub
 End Class
