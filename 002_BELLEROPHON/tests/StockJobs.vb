@@ -132,6 +132,10 @@ Public Class StockJobs
         End Try
     End Function
 
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
         Dim n = s.Boxes.Said.Count
@@ -198,8 +202,8 @@ Public Class StockJobs
         Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
-    ' Stock Records adds two items by code, finds the first by its code and copies it to a new code;
-    ' a code that exists already is refused.
+    ' Stock Records adds two items by code, finds the first by its code, amends its description and
+    ' copies it to a new code; a code that exists already is refused.
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
@@ -218,6 +222,14 @@ Public Class StockJobs
         Assert.Empty(Click(f.bCodeSearch))
         Assert.Equal("1", f.lblResults.Text)
         Assert.Equal("CAB600", f.lProductCode.Text)
+        ' amend: a click on the short description opens its edit box; Enter saves it
+        Reveal(f.lShortDesc)
+        s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
+        Assert.True(f.EditBox.Visible)
+        f.EditBox.Text = "Cabinet 600 wide"
+        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
+        Assert.Equal("Cabinet 600 wide", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
         Dim said = Click(f.btCopyCode)
