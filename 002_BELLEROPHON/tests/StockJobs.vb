@@ -472,4 +472,44 @@ Public Class StockJobs
         Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
         Assert.Equal({"6101 - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
     End Sub
+
+    ' Route Maintenance adds a route type to the default machine group and lists it; a route type
+    ' with no name is refused.
+    <Fact>
+    Public Sub RouteMaintenanceAddsARouteType()
+        ' the default machine group, as Machine Management writes it
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 986001, "Cutting", "")
+        Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
+        f.txtroutename.Text = "Cut and edge"
+        f.ChkX.Checked = True
+        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Assert.Empty(said)
+        Dim v = f.GvRouteTypes
+        Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
+        Assert.Equal("Cutting", CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal("986001", Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge"))
+        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
+        Sql("DELETE FROM agROUTETYPETYPES WHERE GROUPID = ?", "986001")
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 986001)
+    End Sub
+
+    ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
+    Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
+                                   said.Add(String.Join(" ", All(Of Control)(d).Select(Function(c) c.Text)))
+                                   d.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            said.AddRange(Saying(stepToRun))
+        Finally
+            t.Stop()
+        End Try
+        Return said
+    End Function
 End Class
