@@ -494,6 +494,22 @@ Public Class StockJobs
         Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 986001)
     End Sub
 
+    ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
+    <Fact>
+    Public Sub StockBlockingTakesACustomerType()
+        ' a customer type as Divisions/Customer Types writes it
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 988001, "TRD", "Trade")
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
+        Dim v = f.gvCustTypes
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade")
+        Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Assert.Contains("Trade", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
+        Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        ' (other tests of this session count the customer types: the type goes again)
+        Sql("DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID = ?", 988001)
+        Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 988001)
+    End Sub
+
     ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
     Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
         Dim said As New List(Of String)
