@@ -510,6 +510,25 @@ Public Class StockJobs
         Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 988001)
     End Sub
 
+    ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
+    ' one with a field left empty is refused.
+    <Fact>
+    Public Sub RoutesAddsARouteStage()
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 989001, "Edging", "")
+        Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
+        f.tbRoute.Text = "Edge band"
+        f.tbCode.Text = "EB1"
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
+        f.tbCost.Text = "2.5"
+        Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
+        Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
+        Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal("Edging", stage.SubItems(4).Text)
+        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
+        Sql("DELETE FROM s3ROUTESTAGES WHERE rGROUPID = ?", 989001)
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 989001)
+    End Sub
+
     ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
     Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
         Dim said As New List(Of String)
