@@ -529,6 +529,21 @@ Public Class StockJobs
         Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 989001)
     End Sub
 
+    ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
+    ' picked from its list. (No screen enters price groups, so a new range stops there; see the report.)
+    <Fact>
+    Public Sub RangesWantAPriceGroupAndCatalogueType()
+        Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        f.txtRangeName.Text = "Oak Shaker"
+        Dim refusal = "You must Enter a Range Name, Price Group and Catalogue Type for the New Range."
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Picking(Sub() f.btLUCatType.PerformClick())
+        Assert.Equal("NOT REQUIRED", f.txtCatType.Text)
+        Assert.Equal("1", f.lblCatTypeID.Text)
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+    End Sub
+
     ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
     Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
         Dim said As New List(Of String)
