@@ -61,6 +61,16 @@ Public Class StockJobs
         s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty}))
     End Sub
 
+    ' A supplier as Suppliers saves one: every box saved, the blank ones as ''.
+    Private Sub Supplier(ByVal id As Integer, ByVal code As String, ByVal name As String)
+        Dim blank = {"sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE", "sCOUNTRY", "sPHONE", "sFAX", "sMOBILE", "sCONTACTTITLE",
+                     "sCONTACTFORENAME", "sCONTACTSURNAME", "sCONTACTJOB", "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2TITLE", "sCONTACT2JOB",
+                     "sWEBSITE", "sEMAIL", "sACCOUNTNUMBER"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
+            String.Join(", ", blank) & ") VALUES (?, ?, ?, ?, ?, ?, ?, '0', '0', 'False', 'True', 'False', 'False', 1" & String.Concat(blank.Select(Function(c) ", ''")) & ")",
+            id, code, name, s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+    End Sub
+
     ' A published stock item with one range, as Stock Records writes it (its master and description
     ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
@@ -105,6 +115,26 @@ Public Class StockJobs
         Next
         Return found
     End Function
+
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
+    Private Function Picking(ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
 
     ' What the boxes said while a step ran.
     Private Function Saying(ByVal stepToRun As Action) As List(Of String)
@@ -172,8 +202,8 @@ Public Class StockJobs
         Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
-    ' Stock Records adds two items by code, finds the first by its code and copies it to a new code;
-    ' a code that exists already is refused.
+    ' Stock Records adds two items by code, finds the first by its code, amends its description and
+    ' copies it to a new code; a code that exists already is refused.
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
@@ -192,6 +222,14 @@ Public Class StockJobs
         Assert.Empty(Click(f.bCodeSearch))
         Assert.Equal("1", f.lblResults.Text)
         Assert.Equal("CAB600", f.lProductCode.Text)
+        ' amend: a click on the short description opens its edit box; Enter saves it
+        Reveal(f.lShortDesc)
+        s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
+        Assert.True(f.EditBox.Visible)
+        f.EditBox.Text = "Cabinet 600 wide"
+        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
+        Assert.Equal("Cabinet 600 wide", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
         Dim said = Click(f.btCopyCode)
@@ -314,4 +352,214 @@ Public Class StockJobs
         Assert.Equal("20", item(col))
         IO.File.Delete(file)
     End Sub
+
+    ' Supplier Stock Import reads a supplier's file in the layout of its own export: a new code is
+    ' added with its range price and the supplier's code for it; a line naming a supplier that does
+    ' not exist is skipped.
+    <Fact>
+    Public Sub SupplierStockImportAddsTheFilesItems()
+        ' the supplier and range as Suppliers and Ranges write them, and a stock type
+        Supplier(970001, "IMP01", "Import Supplies")
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 970002, "Shaker", "SHK")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 970003, "97", "Doors")
+        Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
+        IO.File.WriteAllLines(file, {head.TrimEnd(","c),
+            "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Shaker,False,,False,",
+            "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Shaker,False,,False,"})
+        Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
+        Assert.Equal({"You haven't selected a Stock File to Import."}, Saying(Sub() f.btnAddProds.PerformClick()))
+        WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
+        Dim said = Saying(Sub() f.btnAddProds.PerformClick())
+        Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
+        Assert.Contains("Codes Added: 1", said.Last())
+        Assert.Contains("Codes Skipped: 1", said.Last())
+        Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
+        Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
+        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 970002))
+        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 970001))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        IO.File.Delete(file)
+    End Sub
+
+    ' Goods In: a delivery note of a supplier is made, the purchase order it brings is linked to it,
+    ' and its line is booked in: the order line is received, the order closed, and the item's range
+    ' gains the stock it had on order.
+    <Fact>
+    Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
+        StockItemWithARange(980000, "HINGE9", "Standard")
+        ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
+        Supplier(980010, "HGS", "Hinge Supplies")
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            980011, 6001, 980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
+            980012, 6001, "HG-9", "Hinge 9", 980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 980004)
+
+        Dim page = OpenFresh("Goods In", "Delivery Notes")
+        Dim f = Session.Find(Of frmGoodsIn)(page)
+        Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        f.tbSup.Text = "Hinge"
+        Picking(Sub() f.btSupFind.PerformClick())
+        Picking(Sub() f.btRecBy.PerformClick())
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbDispatch.Text = "DN-77"
+        f.tbTime.Text = "09:30:00"
+        Assert.Equal({"Created Note"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        Dim note = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "DN-77")
+        s.Boxes.Run(Sub() note.Selected = True)
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbRelPo.Text = "6001"
+        Picking(Sub() f.btRelPo.PerformClick())
+        Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
+        ' (the note's list of orders shows only orders made for a customer; this one is for stock)
+        Assert.Equal("980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+
+        s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
+        Assert.Equal(1, f.lvUpdate.Items.Count)
+        s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
+        Assert.Equal("6", f.tbReq.Text)
+        f.tbQTYREC.Text = "6"
+        Dim no As New MessageBoxes(2)   ' no labels printed
+        no.Run(Sub() f.btUpdate.PerformClick())
+        Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
+        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 980012)))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 980012))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 980011))
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 980004)
+        Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
+        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 980000))
+        page.Dispose()   ' (the program keeps one Delivery Notes tab: a later test starts afresh)
+    End Sub
+
+    ' Stock Valuations values a bought-in item at its default supplier's cost times its current
+    ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
+    <Fact>
+    Public Sub StockValuationsFollowTheLevel()
+        StockItemWithARange(990000, "PANEL9", "Panel")
+        ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
+        Supplier(990010, "PNL", "Panel Supplies")
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 990011, 990010, 990002, 990000)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+            990012, 990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 990003)
+        Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
+        f.txtStockSearch.Text = "PANEL9"
+        Dim value = Function()
+                        Assert.Empty(Saying(Sub() f.btnRefreshView.PerformClick()))
+                        Dim v = f.GridViewValues
+                        Assert.Equal(1, v.RowCount)
+                        Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
+                    End Function
+        Assert.Equal("Panel|0|Current level zero.", value())
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 990004)   ' as Book In/Out leaves it
+        Assert.Equal("Panel|40|", value())
+        f.txtStockSearch.Text = "NOSUCH"
+        Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
+    End Sub
+
+    ' Expected/Overdue Deliveries shows, on the day a purchase order is due, its supplier with the
+    ' order (its number and the supplier's reference).
+    <Fact>
+    Public Sub ExpectedDeliveriesShowTodaysOrders()
+        Supplier(985010, "EXP", "Expected Supplies")
+        ' an ordered purchase order due today, as Purchasing leaves it
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            985011, 6101, 985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+        Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
+        Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
+        Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
+        Assert.Equal({"6101 - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+    End Sub
+
+    ' Route Maintenance adds a route type to the default machine group and lists it; a route type
+    ' with no name is refused.
+    <Fact>
+    Public Sub RouteMaintenanceAddsARouteType()
+        ' the default machine group, as Machine Management writes it
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 986001, "Cutting", "")
+        Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
+        f.txtroutename.Text = "Cut and edge"
+        f.ChkX.Checked = True
+        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Assert.Empty(said)
+        Dim v = f.GvRouteTypes
+        Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
+        Assert.Equal("Cutting", CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal("986001", Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge"))
+        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
+        Sql("DELETE FROM agROUTETYPETYPES WHERE GROUPID = ?", "986001")
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 986001)
+    End Sub
+
+    ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
+    <Fact>
+    Public Sub StockBlockingTakesACustomerType()
+        ' a customer type as Divisions/Customer Types writes it
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 988001, "TRD", "Trade")
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
+        Dim v = f.gvCustTypes
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade")
+        Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Assert.Contains("Trade", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
+        Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        ' (other tests of this session count the customer types: the type goes again)
+        Sql("DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID = ?", 988001)
+        Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 988001)
+    End Sub
+
+    ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
+    ' one with a field left empty is refused.
+    <Fact>
+    Public Sub RoutesAddsARouteStage()
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 989001, "Edging", "")
+        Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
+        f.tbRoute.Text = "Edge band"
+        f.tbCode.Text = "EB1"
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
+        f.tbCost.Text = "2.5"
+        Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
+        Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
+        Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal("Edging", stage.SubItems(4).Text)
+        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
+        Sql("DELETE FROM s3ROUTESTAGES WHERE rGROUPID = ?", 989001)
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 989001)
+    End Sub
+
+    ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
+    ' picked from its list. (No screen enters price groups, so a new range stops there; see the report.)
+    <Fact>
+    Public Sub RangesWantAPriceGroupAndCatalogueType()
+        Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        f.txtRangeName.Text = "Oak Shaker"
+        Dim refusal = "You must Enter a Range Name, Price Group and Catalogue Type for the New Range."
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Picking(Sub() f.btLUCatType.PerformClick())
+        Assert.Equal("NOT REQUIRED", f.txtCatType.Text)
+        Assert.Equal("1", f.lblCatTypeID.Text)
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+    End Sub
+
+    ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
+    Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
+                                   said.Add(String.Join(" ", All(Of Control)(d).Select(Function(c) c.Text)))
+                                   d.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            said.AddRange(Saying(stepToRun))
+        Finally
+            t.Stop()
+        End Try
+        Return said
+    End Function
 End Class
