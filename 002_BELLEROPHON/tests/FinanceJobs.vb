@@ -39,24 +39,28 @@ Public Class FinanceJobs
     Private Sub EnterStock()
         If seeded Then Return
         seeded = True
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 910001, "1", "Cabinets")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910002, 910002, "BASE600", "Base unit 600", "Base 600", 910001)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910003, 910003, "WALL500", "Wall unit 500", "Wall 500", 910001)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 910004, "Shaker", "SHK")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 910005, "Ivory", "IV", "Ivory")
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 910006, "L", "Left")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 910007, "Showroom", "SHOW1", 1)
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 930001, "1", "Cabinets")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930002, 930002, "BASE600", "Base unit 600", "Base 600", 930001)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930003, 930003, "WALL500", "Wall unit 500", "Wall 500", 930001)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
+        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 930007, "Showroom", "SHOW1", 1)
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?)", 930010, "TRADE", "Trade")
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
         ' the standard and zero rates in Currency/VAT Maint.)
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910008, "R", 5, "Reduced Rate", 3, "False")
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910009, "E", 0, "Exempt", 4, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930009, "E", 0, "Exempt", 4, "False")
     End Sub
 
     Private Sub EnterCustomer(ByVal id As Integer, ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, name, "ACC" & id, "True", s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, ADDRESS1, POSTCODE, INVOICE, DELIVERY, HEADOFFICE) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y")
+        EnterStock()
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, id, name, "ACC" & id, "True", 930010, s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
+        Dim cols = {"ADDRESS1", "POSTCODE", "INVOICE", "DELIVERY", "HEADOFFICE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
+                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(id + 1), id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y"}.Concat(cols.Skip(5).Select(Function(c) CObj(""))).ToArray())
     End Sub
 
     ' A live sales order of two lines, as the order screens leave it once despatched: its header,
@@ -65,13 +69,13 @@ Public Class FinanceJobs
         EnterStock()
         Dim today = Now.ToString("MM/dd/yyyy")
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, SALESOUTLET, INVOICED, LASTUPDATE, LASTUSER, LASTTIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 910007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 930007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 910004, 910005, s.Main.UserId, today)
+            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 930004, 930005, s.Main.UserId, today)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, 910002, 2, 910004, 910005, 910006, 150, 120)
+            id + 1, id, 930002, 2, 930004, 930005, 930006, 150, 120)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id, 910003, 1, 910004, 910005, 910006, 90, 80)
+            id + 2, id, 930003, 1, 930004, 930005, 930006, 90, 80)
         Return id
     End Function
 
@@ -84,19 +88,19 @@ Public Class FinanceJobs
     ' on the ticked order marks it invoiced (with nothing ticked the program says so).
     <Fact>
     Public Sub InvoicesShowsAndSetsAnOrderInvoiced()
-        EnterCustomer(911000, "Acme Kitchens")
-        Dim ord = EnterOrder(911010, 911000, CInt(s3GBCode.cnstDESPATCHED))
-        EnterReport(911020, "INVOICE")
+        EnterCustomer(931000, "Acme Kitchens")
+        Dim ord = EnterOrder(931010, 931000, CInt(s3GBCode.cnstDESPATCHED))
+        EnterReport(931020, "INVOICE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmInvoices)(Open("Finance", "Invoices"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim node = f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
-        Assert.Equal("SO911010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
+        Assert.Equal("SO931010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
         f.tvOrds.SelectedNode = node
         s.Boxes.Run(Sub() f.btnShowInv.PerformClick())
-        Assert.Equal("Single Inv SO911010 ", f.tcInvoice.SelectedTab.Text)
+        Assert.Equal("Single Inv SO931010 ", f.tcInvoice.SelectedTab.Text)
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.tcInvoice.SelectedTab)
-        Assert.StartsWith("{s3ORDERS.SYSID} = 911010 ", viewer.SelectionFormula)
+        Assert.StartsWith("{s3ORDERS.SYSID} = 931010 ", viewer.SelectionFormula)
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.SetAsInvoicedToolStripMenuItem.PerformClick())
         Assert.Equal({"Are you sure you want to set all the Ticked Orders as Invoiced?", "No Orders were set as Invoiced as No Orders were Ticked."}, s.Boxes.Said.Skip(n))
@@ -112,8 +116,8 @@ Public Class FinanceJobs
     ' is saved and listed; a second on the same line, and one of no value, are refused.
     <Fact>
     Public Sub CreditNotesCreditsALine()
-        EnterCustomer(912000, "Bell Interiors")
-        Dim ord = EnterOrder(912010, 912000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
+        EnterCustomer(932000, "Bell Interiors")
+        Dim ord = EnterOrder(932010, 932000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCredit)(Open("Finance", "Credit Notes"))
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
@@ -172,8 +176,8 @@ Public Class FinanceJobs
     ' shows the order with its two lines for amending.
     <Fact>
     Public Sub SalesOrdersShowsAnOrderWithItsLines()
-        EnterCustomer(913000, "Cole Homes")
-        Dim ord = EnterOrder(913010, 913000, CInt(s3GBCode.cnstONORDER))
+        EnterCustomer(933000, "Cole Homes")
+        Dim ord = EnterOrder(933010, 933000, CInt(s3GBCode.cnstONORDER))
         Dim m = Session.Find(Of frmSalesOrds)(Open("Finance", "Sales Orders"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
@@ -186,7 +190,7 @@ Public Class FinanceJobs
         f.dgOrders.ClearSelection()
         row.Selected = True
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgOrders, {EventArgs.Empty}))
-        Assert.Equal("SO913010", f.lblORDERNO.Text)
+        Assert.Equal("SO933010", f.lblORDERNO.Text)
         Dim lines = f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToList()
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and View/Amend this Order?"}, s.Boxes.Said.Skip(n))
         Assert.Equal(2, lines.Count)
@@ -194,4 +198,74 @@ Public Class FinanceJobs
         Assert.Contains("|1|WALL500|", lines(1))
     End Sub
 
+    ' What Purchasing needs of its user: purchasing power on the user's staff record (its staff id a
+    ' number, as the purchasing power's is), an accounting period, a cost centre and an account code
+    ' the user may use; then a supplier who supplies a bought-in stock item, as their screens write them.
+    Private Shared purchasing As Boolean
+    Private Sub EnterPurchasing()
+        EnterStock()
+        If purchasing Then Return
+        purchasing = True
+        Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 934002, 934001, 5000, 50000, "False")
+        Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+        Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 934004, 1, s.Main.UserId)
+        Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 934005, "4000", "Materials", "True", "False")
+        Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 934006, 934005, s.Main.UserId)
+        Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, " & String.Join(", ", cols) & ") VALUES (?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            934007, "TIMB", "Timber Co", "Tom", "Hall", "2 Yard Rd", "", "", "", "", "CD3 4EF")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            934010, 934007, 934009, "TC-H1", "Hinge soft close", 2.5, 2, 1)
+    End Sub
+
+    ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
+    ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
+    ' refused.
+    <Fact>
+    Public Sub PurchasingSavesANewPurchaseOrder()
+        EnterPurchasing()
+        EnterCustomer(934100, "Dale Builders")
+        AsBuyer(Sub() NewPurchaseOrder())
+    End Sub
+
+    ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
+    Private Sub AsBuyer(ByVal stepToRun As Action)
+        Dim staffId = CStr(Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
+        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "934001", s.Main.UserId)
+        Try
+            stepToRun()
+        Finally
+            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+        End Try
+    End Sub
+
+    Private Sub NewPurchaseOrder()
+        Dim n = s.Boxes.Said.Count
+        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
+        Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
+        Assert.Equal("5,000.00", f.lblCreditLimit.Text)
+        f.cboxSuppName.SelectedItem = "Timber Co"
+        f.cboxCustName.SelectedItem = "Dale Builders"
+        f.txtCode.Text = "HINGE1"
+        f.txtQty.Text = ""
+        f.txtCostCentre.Text = "GEN"
+        f.txtAccCode.Text = "4000"
+        f.cboxEmpName.SelectedIndex = 0
+        s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Assert.Equal("Item must have a Qty.", s.Boxes.Said.Last())
+        f.txtQty.Text = "10"
+        s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Assert.Equal({"TC-H1", "10", "Hinge soft close"}, {f.lviewItems.Items(0).SubItems(1).Text, f.lviewItems.Items(0).SubItems(2).Text, f.lviewItems.Items(0).SubItems(3).Text})
+        f.chkReqDelDate.Checked = True
+        f.dtpReqDelDate.Value = Today.AddDays(7)
+        s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
+        ' (Mono enters the form's first box, the supplier's, when the form is made visible before it
+        ' has its main window: that box's Enter then finds no connection and says so, once.)
+        Assert.Equal({"Error Populating Supplier Names.", "Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
+        Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
 End Class
