@@ -224,10 +224,45 @@ Public Class FinanceJobs
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
     ' refused.
     <Fact>
-    Public Sub PurchasingSavesANewPurchaseOrder()
+    Public Sub PurchasingSavesAndAuthorisesAPurchaseOrder()
         EnterPurchasing()
         EnterCustomer(934100, "Dale Builders")
-        AsBuyer(Sub() NewPurchaseOrder())
+        Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
+        AsBuyer(Sub()
+                    NewPurchaseOrder()
+                    AuthorisePurchaseOrder()
+                End Sub)
+    End Sub
+
+    ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
+    ' password (wrong ones are refused); the ticked line is authorised.
+    Private Sub AuthorisePurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
+        Dim f = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
+        Dim po = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1")
+        Assert.Equal("NOT AUTHORISED", po.SubItems(1).Text)
+        ' (the user clicks into the list: it has the focus while an order is picked, and loses it to
+        ' the lines below)
+        Dim focus = Sub(c As Control, name As String) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        focus(f.lviewPOList, "OnGotFocus")
+        s.Boxes.Run(Sub() po.Selected = True)
+        focus(f.lviewPOList, "OnLostFocus")
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Assert.Equal(1, f.lviewItems.Items.Count)
+        Dim n = s.Boxes.Said.Count
+        f.txtPass1.Text = "x"
+        f.txtPass2.Text = "x"
+        s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
+        Assert.Equal("The letters entered are not valid. Edit mode Aborted.", s.Boxes.Said.Last())
+        f.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(f.lblLetter1.Text), 1)
+        f.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(f.lblLetter2.Text), 1)
+        s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
+        Assert.Equal("Edit Mode", f.lblStatus.Text)
+        s.Boxes.Run(Sub() f.lviewItems.Items(0).Checked = True)
+        Assert.Equal({"The letters entered are not valid. Edit mode Aborted."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
+        Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
     ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
