@@ -303,4 +303,41 @@ Public Class FinanceJobs
         Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
         Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
+    ' Assign Orders to Routes > Not Assigned lists the live order awaiting delivery and the route
+    ' scheduled next week with its van; Update assigns the order to it (confirmed): it leaves the
+    ' list, is delivered on the route's date and shows under Assigned.
+    <Fact>
+    Public Sub AssignOrdersPutsAnOrderOnAScheduledRoute()
+        EnterCustomer(935000, "Eden Homes")
+        Dim ord = EnterOrder(935010, 935000, CInt(s3GBCode.cnstAWAITDEL))
+        Sql("UPDATE s3ORDERS SET DELADDID = ? WHERE SYSID = ?", 935001, ord)
+        Dim day = Today.AddDays(7)
+        ' as Manage Routes, Route Schedules and Assign Vans write them: a route, its one-off schedule on
+        ' a day, a van of 20 units on that day's route
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 935020, "East", "Hull", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 935021, 935020)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            935022, 935021, "True", "False", "False", "False", day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
+        Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
+        Dim m = Session.Find(Of frmDispAssignOrders)(Open("Dispatch", "Assign Orders to Routes"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() m.bbiNotAssigned.PerformClick())
+        Dim f = Session.Find(Of frmViewUnAssignedOrds)(m.xtcAssignOrders.SelectedTabPage)
+        Dim item = f.lviewOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO935010")
+        Assert.Equal({"Showroom", "Eden Homes", "3"}, {item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text})
+        Dim route = f.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "935023")
+        Assert.Equal({"East", "One Off", "Van 1", "20"}, {route.SubItems(1).Text, route.SubItems(3).Text, route.SubItems(4).Text, route.SubItems(8).Text})
+        item.Selected = True
+        route.Selected = True
+        s.Boxes.Run(Sub() f.btnUpdateOrd.PerformClick())
+        ' (no post code list is loaded, so the order's place is not known and the program asks first)
+        Assert.Equal({"This Order doesn't appear to fit on the Scheduled Route as none of it's Waypoints are close enough." & vbNewLine & "Are you sure you want to Assign it?",
+                      "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List."}, s.Boxes.Said.Skip(n))
+        Assert.DoesNotContain("SO935010", f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal(day, CDate(Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
+        Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
+    End Sub
+
 End Class
