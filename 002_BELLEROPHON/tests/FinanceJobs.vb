@@ -340,4 +340,36 @@ Public Class FinanceJobs
         Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
     End Sub
 
+    ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
+    ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
+    ' (no printer here: the note is written to a file).
+    <Fact>
+    Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnTodaysRoute()
+        EnterCustomer(936000, "Fern Lofts")
+        Dim ord = EnterOrder(936010, 936000, CInt(s3GBCode.cnstAWAITDEL))
+        ' as the order screen types the order, and Route Schedules and Assign Orders put it on a route
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            936022, 936021, "True", "False", "False", "False", Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        EnterReport(936025, "PRE-DELNOTE")
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmDispNotes)(Open("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
+        Dim order = route.Nodes.Cast(Of TreeNode)().Single()
+        Assert.Equal("SO936010", order.Text)
+        s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
+        Assert.Equal("There are no Orders Ticked.", s.Boxes.Said.Last())
+        order.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT936025.pdf")
+        IO.File.Delete(pdf)
+        s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
+        Assert.Equal({"Print Delivery Notes for the Ticked Orders to Default Printer?", "There are no Orders Ticked.",
+                      "Print Delivery Notes for the Ticked Orders to Default Printer?", "The Delivery Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
+        Assert.Contains("{s3ORDERS.SYSID} = 936010 ", IO.File.ReadAllText(pdf))
+    End Sub
 End Class

@@ -25,7 +25,7 @@ INSERT INTO [dbo].[s3ORDERPROGRESS] ([SYSID], [oCODE], [oDESCRIPTION], [oORDER])
   (12, 'PDES', 'Part Despatched', 12), (13, 'DESP', 'Despatched', 13), (14, 'DELSIGN', 'Delivered Signed', 14),
   (15, 'DELNOTSIGN', 'Delivered Not Signed', 15), (16, 'INV', 'Invoiced', 16), (17, 'COMP', 'Complete', 17)
 GO
-INSERT INTO [dbo].[s3ORDERTYPELEVEL3] ([SYSID], [lDESC]) VALUES (1, 'NORMAL'), (2, 'SERVICE'), (3, 'INTERNAL')
+INSERT INTO [dbo].[s3ORDERTYPELEVEL3] ([SYSID], [lDESC], [bHIDE]) VALUES (1, 'NORMAL', 0), (2, 'SERVICE', 0), (3, 'INTERNAL', 0)
 GO
 INSERT INTO [dbo].[s3COSTCENTRES] ([SYSID], [CODE], [DESCRIPTION], [bDEFAULT], [bENABLED]) VALUES (1, 'GEN', 'General', 1, 1)
 GO
