@@ -372,4 +372,21 @@ Public Class FinanceJobs
                       "Print Delivery Notes for the Ticked Orders to Default Printer?", "The Delivery Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
         Assert.Contains("{s3ORDERS.SYSID} = 936010 ", IO.File.ReadAllText(pdf))
     End Sub
+    ' Factory Order Line Collation: its maintenance page lists the product types for box types;
+    ' the order found by its number shows its two lines ready to box.
+    <Fact>
+    Public Sub FactoryOrderLineCollationShowsAnOrdersLines()
+        EnterCustomer(937000, "Glen Barns")
+        Dim ord = EnterOrder(937010, 937000, CInt(s3GBCode.cnstPACKED))
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmBoxColl)(Open("Dispatch", "Factory Order Line Collation"))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
+        Assert.Contains("Cabinets", Enumerable.Range(0, f.GridViewProdTypes.RowCount).Select(Function(i) CStr(f.GridViewProdTypes.GetRowCellValue(i, "Type Desc"))))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxItems)
+        f.txtFindOrder.Text = ord.ToString()
+        s.Boxes.Run(Sub() f.txtFindOrder.Controls.OfType(Of Button)().First().PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Items for the Order SO937010", f.GroupControl2.Text)
+        Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
+    End Sub
 End Class
