@@ -211,9 +211,12 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 934004, 1, s.Main.UserId)
         Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 934005, "4000", "Materials", "True", "False")
         Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 934006, 934005, s.Main.UserId)
-        Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE"}
-        Sql("INSERT INTO s3SUPPLIERS (SYSID, " & String.Join(", ", cols) & ") VALUES (?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            934007, "TIMB", "Timber Co", "Tom", "Hall", "2 Yard Rd", "", "", "", "", "CD3 4EF")
+        ' (the supplier screen saves each of its text boxes, blank ones as '')
+        Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sPOSTCODE", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5",
+                    "sACCOUNTNUMBER", "sPHONE", "sCOUNTRY", "sFAX", "sMOBILE", "sEMAIL", "sWEBSITE", "sCONTACTTITLE", "sCONTACTJOB", "sCONTACT2TITLE",
+                    "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2JOB", "sCREDITLIMIT", "sMINORDVALUE"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, " & String.Join(", ", cols) & ") VALUES (?, ?, ?, ?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(934007), s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"), "TIMB", "Timber Co", "Tom", "Hall", "2 Yard Rd", "CD3 4EF"}.Concat(cols.Skip(6).Select(Function(c) CObj(""))).ToArray())
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
@@ -388,5 +391,23 @@ Public Class FinanceJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Items for the Order SO937010", f.GroupControl2.Text)
         Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
+    End Sub
+    ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
+    ' message. (PO Collation and Suppliers are left out: see the report.)
+    <Fact>
+    Public Sub PurchasingScreensOpen()
+        EnterPurchasing()
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+                    Dim n = s.Boxes.Said.Count
+                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres}.Select(
+                        Function(b)
+                            s.Boxes.Run(Sub() b.PerformClick())
+                            Return menu.xtcPurchasing.SelectedTabPage.Text
+                        End Function).ToList()
+                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres"}, opened)
+                    Assert.Empty(s.Boxes.Said.Skip(n))
+                End Sub)
+        Assert.IsType(Of frmPOInv)(Open("Finance", "PO Invoicing").Controls(0))
     End Sub
 End Class
