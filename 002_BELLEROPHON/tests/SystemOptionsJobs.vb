@@ -151,6 +151,45 @@ Public Class SystemOptionsJobs
         Assert.Equal("System Administrator", f.lviewUsers.Items.Cast(Of ListViewItem)().Single().SubItems(1).Text)
     End Sub
 
+    ' Sales Outlets adds an outlet of a division and customer type; an outlet number in use is refused.
+    <Fact>
+    Public Sub SalesOutletsAddsAnOutlet()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        Dim n = s.Boxes.Said.Count
+        For Each name In {"High Street", "Market Square"}
+            f.txtOutletNo.Text = "7" : f.txtAccNo.Text = name.Substring(0, 4) : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
+            f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
+            f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
+            s.Boxes.Run(Sub() Click(f.btnAddNew))
+        Next
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together.",
+                      "The Outlet No already exists. Please check and re-enter."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT o.NAME, o.CREDITLIMIT, a.ADDRESS1 FROM s3SALESOUTLETS o JOIN s3SALESOUTLETSADDRESSES a ON a.CUSTOMERID = o.SYSID WHERE o.CUSTOMERNO = ?", 7)
+        Assert.Equal({"High Street", "500", "1 High Street"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("High Street", CStr(f.GridViewOutlets.GetRowCellValue(0, "Outlet Name")))
+    End Sub
+
+    ' Company Information adds the company's details, then shows them again for update.
+    <Fact>
+    Public Sub CompanyInformationAddsAndUpdatesTheDetails()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmCompanyInfo)(m, m.bbiInvLookup)
+        Assert.Equal("Add Company", f.SimpleButton1.Text)
+        f.TextEdit1.Text = "Acme Ltd" : f.MemoEdit1.Text = "1 High St" : f.TextEdit2.Text = "AB1 2CD" : f.TextEdit3.Text = "GB123"
+        f.TextEdit4.Text = "0123" : f.TextEdit5.Text = "0124" : f.TextEdit6.Text = "info@acme.test" : f.TextEdit7.Text = "acme.test" : f.TextEdit8.Text = "4567"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.SimpleButton1.PerformClick())
+        Assert.Equal("Update Info", f.SimpleButton1.Text)
+        Assert.Equal({"Acme Ltd", "1 High St", "AB1 2CD", "GB123", "0123", "0124", "info@acme.test", "acme.test", "4567"},
+                     {f.TextEdit1, f.MemoEdit1, f.TextEdit2, f.TextEdit3, f.TextEdit4, f.TextEdit5, f.TextEdit6, f.TextEdit7, f.TextEdit8}.Select(Function(t) t.Text))
+        f.TextEdit4.Text = "0999"
+        s.Boxes.Run(Sub() f.SimpleButton1.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("0999", CStr(Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>

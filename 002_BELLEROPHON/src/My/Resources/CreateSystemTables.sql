@@ -17,10 +17,10 @@ CREATE TABLE [dbo].[agCAPFORECAST] (
   [sTAGGEDVIEW] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[AGCOMPANYINFORMATION] (
-  [ICOMPANYLOGO] image NULL, [ICOMPANYNUMBER] int NULL, [IFAXNUMBER] nvarchar(255) NULL,
-  [ITELNUMBER] nvarchar(255) NULL, [IVATCODE] nvarchar(255) NULL, [SCOMPANYADDRESS] nvarchar(max) NULL,
-  [SCOMPANYNAME] nvarchar(255) NULL, [SCOMPANYPOSTCODE] nvarchar(255) NULL, [SEMAIL] nvarchar(max) NULL,
-  [SURL] nvarchar(255) NULL, [SYSCOMPANYID] int NULL)
+  [SYSCOMPANYID] int NULL, [SCOMPANYNAME] nvarchar(255) NULL, [SCOMPANYADDRESS] nvarchar(max) NULL,
+  [SCOMPANYPOSTCODE] nvarchar(255) NULL, [ICOMPANYLOGO] image NULL, [IVATCODE] nvarchar(255) NULL,
+  [ITELNUMBER] nvarchar(255) NULL, [IFAXNUMBER] nvarchar(255) NULL, [SEMAIL] nvarchar(max) NULL,
+  [SURL] nvarchar(255) NULL, [ICOMPANYNUMBER] int NULL)
 GO
 CREATE TABLE [dbo].[agCRMAudit] (
   [sysCRMAudit] int NULL, [action] nvarchar(255) NULL, [recordID] int NULL, [tableName] nvarchar(255) NULL,
