@@ -190,6 +190,33 @@ Public Class SystemOptionsJobs
         Assert.Equal("0999", CStr(Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
 
+    ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
+    <Fact>
+    Public Sub PdaUserSetupMakesAUserAPdaUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Click(f.btnSetAsPDAUser))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.True(CBool(Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
+    End Sub
+
+    ' Bellerophon LIVE User Setup (which this edition hides) makes the user a LIVE user, with
+    ' settings of their own.
+    <Fact>
+    Public Sub LiveUserSetupMakesAUserALiveUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmWebOrdSetup)(m, m.bbiWebSetup)
+        f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Click(f.btnSetAsWebUser))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.True(CBool(Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.Equal("True", CStr(Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
