@@ -217,6 +217,41 @@ Public Class SystemOptionsJobs
         Assert.Equal("True", CStr(Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
     End Sub
 
+    ' Purchase Management (which this edition hides) gives a staff member, found by name, a credit
+    ' limit and an annual allowance; the same staff member is not added twice.
+    <Fact>
+    Public Sub PurchaseManagementGivesAStaffMemberACreditLimit()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmPOManage)(m, m.bbiPurchManage)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.txtName.Text = "System Adm"
+            PickInLookup("Name", "System Administrator", Sub() f.GetType().GetMethod("txtName_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.txtName, New KeyEventArgs(Keys.Enter)}))
+            f.txtCreditLimit.Text = "1000" : f.txtAnnualAllow.Text = "5000"
+            s.Boxes.Run(Sub() Click(f.btnAddNew))
+        Next
+        Assert.Equal({"Are you sure you want to Add these New Details?",
+                      "The staff member you are trying to add has already been added to the list. Please check."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("System Administrator", CStr(f.gvStaff.GetRowCellValue(0, "Name")))
+        Assert.Equal(1000.0, CDbl(f.gvStaff.GetRowCellValue(0, "CreditLimit")))
+        Assert.Equal(1, f.gvStaff.RowCount)
+    End Sub
+
+    ' Runs a step that opens the program's lookup grid, and picks the row whose column has the value.
+    Private Sub PickInLookup(ByVal column As String, ByVal value As String, ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmGridPicker)().FirstOrDefault(Function(x) x.Visible)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, column)) = value)
+                               d.btnOK.PerformClick()
+                           End Sub
+        t.Start()
+        s.Boxes.Run(stepToRun)
+        t.Stop()
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
