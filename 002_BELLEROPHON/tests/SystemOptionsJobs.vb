@@ -252,6 +252,22 @@ Public Class SystemOptionsJobs
         t.Stop()
     End Sub
 
+    ' Report Store (which this edition hides) creates a report group; a group of that name again is
+    ' refused.
+    <Fact>
+    Public Sub ReportStoreCreatesAReportGroup()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmReportStore1)(m, m.bbiRepStore)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.btnCreateGroup.Text = "Sales reports"
+            s.Boxes.Run(Sub() f.GetType().GetMethod("btnCreateGroup_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.btnCreateGroup, Nothing}))
+        Next
+        Assert.Equal({"The report group you are trying to add already exists. Please amend and try again."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agREPORTSTOREGROUPS WHERE vGROUPNAME = ?", "Sales reports"))
+        Assert.Equal(1, f.gvReportGroups.RowCount)
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
@@ -497,5 +513,31 @@ Public Class SystemOptionsCrmJobs
         s.Boxes.Run(Sub() m.bbiCRMEvents.PerformClick())
         Dim f = Session.Find(Of frmEvents)(m.xtcSystem.SelectedTabPage)
         Assert.Equal("New customer", CStr(f.GridView1.GetRowCellValue(0, "Event Name")))
+    End Sub
+End Class
+
+' Closing the main window with Yes (a session of its own, since it ends that session).
+Public Class MainWindowExitJob
+    ' Yes to the exit question logs the user out (a LOGOUT row after the LOGIN one) and closes the
+    ' program's windows.
+    <Fact>
+    Public Sub ExitLogsTheUserOut()
+        Dim s As New HelpdeskSession()
+        Dim db = s3GBCode.cnstDBNAME
+        s.Boxes.Run(Sub() s.Main.Close())
+        Assert.Equal("Are you sure you want to Exit the System? All Un-Saved work will be lost.", s.Boxes.Said.Last())
+        Assert.True(s.Main.IsDisposed)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.Visible)
+        Dim c As New ADODB.Connection()
+        c.Open("Provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=" & db & ";Integrated Security=SSPI")
+        Dim rs As New ADODB.Recordset()
+        rs.Open("SELECT STATUS FROM s3USERMOVEMENTS WHERE USERID = 1 ORDER BY SYSID", c)
+        Dim statuses As New List(Of String)
+        Do While Not rs.EOF
+            statuses.Add(CStr(rs.Fields("STATUS").Value))
+            rs.MoveNext()
+        Loop
+        c.Close()
+        Assert.Equal({"LOGIN", "LOGOUT"}, statuses)
     End Sub
 End Class
