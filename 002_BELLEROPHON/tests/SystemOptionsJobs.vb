@@ -77,8 +77,10 @@ Public Class SystemOptionsJobs
         For Each p In m.xtcSystem.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Staff and Users").ToList()
             p.Dispose()
         Next
-        Dim n = s.Boxes.Said.Count
+        ' (The list opens on its first row; when that is the first user, who has no customer type, the
+        ' program's own cast of it fails: "Error Populating Users List.")
         Dim f = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnClear.PerformClick())
         f.txtForename.Text = "Jane"
         f.txtSurname.Text = "Doe"
@@ -92,13 +94,16 @@ Public Class SystemOptionsJobs
         f.cboxAccess.SelectedItem = "1"
         f.cboxCustType.SelectedItem = "End User"
         s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
-        ' (The list opens on the first user, who has no customer type: the program's own cast of it
-        ' fails. The server login the program then adds is SQL Server's CREATE LOGIN, which the
-        ' stand-in does not give: its users all come in through Integrated Security.)
-        Assert.Equal({"Error Populating Users List.", "Are you sure you want to save the new staff member?", "Save the New User Details?",
+        ' (The server login the program then adds is SQL Server's CREATE LOGIN, which the stand-in
+        ' does not give: its users all come in through Integrated Security.)
+        Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
                       "Error Adding Login Details to Server. Check Login Details don't already exist in Database.",
                       "The New User details have been Saved."}, s.Boxes.Said.Skip(n))
         Assert.Equal("1", CStr(Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
+        ' The trial's licence is for one user: with two enabled now, a further user is refused.
+        n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
+        Assert.Equal({"You have reached the Maximum amount of Users you can setup under your current License agreement."}, s.Boxes.Said.Skip(n))
 
         Dim admin = s.Main.UserId
         SwitchUser("jdoe", "secret")
@@ -266,6 +271,22 @@ Public Class SystemOptionsJobs
         Assert.Equal({"The report group you are trying to add already exists. Please amend and try again."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agREPORTSTOREGROUPS WHERE vGROUPNAME = ?", "Sales reports"))
         Assert.Equal(1, f.gvReportGroups.RowCount)
+    End Sub
+
+    ' Users (which this edition hides) starts a user for a staff member without one, suggesting a
+    ' user name from their name. (Its Access Level list has no levels to pick: the screen fills none.)
+    <Fact>
+    Public Sub UsersSuggestsAUserNameForAStaffMember()
+        Dim m = SysMenu()
+        ' (a staff member as Staff/Users' Save New writes one: no user yet)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, ROLE, DIVISION, DEPARTMENT, USERID, EMAIL, CANSELL, RETAILOUTLET, ENABLED, CUSTSERV, SALESMANAGER) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930001, "930002", "Sam", "Brown", "", "Retail", 1, 0, "", "False", 0, "True", "False", "False")
+        Dim f = Screen(Of frmUserNew)(m, m.bbiUsers)
+        f.lviewStaff.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "Brown").Selected = True
+        s.Boxes.Run(Sub() Click(f.btnNew))
+        Assert.Equal("New User Details for Sam Brown", f.lblUser.Text)
+        Assert.Equal("sbrown", f.txtUsername.Text)
+        Assert.Equal(0, f.cboxAccess.Items.Count)
     End Sub
 
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
