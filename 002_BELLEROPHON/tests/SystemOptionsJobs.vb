@@ -116,6 +116,16 @@ Public Class SystemOptionsJobs
         Assert.Equal(admin, s.Main.UserId)
     End Sub
 
+    ' Switch User refuses a wrong password and keeps the user who is logged in.
+    <Fact>
+    Public Sub SwitchUserRefusesAWrongPassword()
+        Dim n = s.Boxes.Said.Count
+        SwitchUser("ADMIN", "wrong")
+        Assert.Equal({"Error in Login" & vbNewLine & "Please contact support, quote error L002"}, s.Boxes.Said.Skip(n))
+        Assert.Equal("System Administrator", s.Main.lbluser.Text)
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USER WHERE SYSID = ?", s.Main.UserId))
+    End Sub
+
     ' The application menu's Switch User: the dialog takes the user's name and password.
     Private Sub SwitchUser(ByVal user As String, ByVal password As String)
         Dim t As New Timer With {.Interval = 100}
@@ -287,6 +297,26 @@ Public Class SystemOptionsJobs
         Assert.Equal("New User Details for Sam Brown", f.lblUser.Text)
         Assert.Equal("sbrown", f.txtUsername.Text)
         Assert.Equal(0, f.cboxAccess.Items.Count)
+    End Sub
+
+    ' User/Group Security's Group Admin adds a security group (not twice) and puts a user in it.
+    <Fact>
+    Public Sub UserGroupSecurityAddsAGroupWithAUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmUserSecurity)(m, m.bbiUserGroupSec)
+        s.Boxes.Run(Sub() f.bbiGroupAdmin.PerformClick())
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.txtNewGroup.Text = "Sales"
+            s.Boxes.Run(Sub() f.btnAddNewGroup.PerformClick())
+        Next
+        Assert.Equal({"The Group you are trying to Add already Exists. Please try again."}, s.Boxes.Said.Skip(n))
+        f.GridViewGroups.FocusedRowHandle = 0
+        Assert.Equal("Sales", CStr(f.GridViewGroups.GetRowCellValue(0, "Group Name")))
+        f.cbAddUserToGroup.SelectedItem = "ADMIN"
+        s.Boxes.Run(Sub() f.btnAddUserToGroup.PerformClick())
+        Assert.Equal("System Administrator", CStr(f.GridViewUsersInGroup.GetRowCellValue(0, "Name")))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
 
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
