@@ -45,11 +45,11 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "RT"
-        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
         f.txtCustName.Text = "End User"
         f.txtCustCode.Text = "EU"
         f.cboxCustDivision.SelectedItem = "Retail"
-        s.Boxes.Run(Sub() f.btnAddNewCust.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCust))
     End Sub
 
     <Fact>
@@ -63,7 +63,7 @@ Public Class SystemOptionsJobs
         Dim n = s.Boxes.Said.Count
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "R2"
-        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
         Assert.Equal({"The Division Name you are trying to Add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3STAFFDIVISIONS WHERE DIVISION = ?", "Retail"))
     End Sub
@@ -81,19 +81,19 @@ Public Class SystemOptionsJobs
         ' program's own cast of it fails: "Error Populating Users List.")
         Dim f = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btnClear.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnClear))
         f.txtForename.Text = "Jane"
         f.txtSurname.Text = "Doe"
         f.cboxDivision.SelectedItem = "Retail"
         f.cboxDept.SelectedItem = "Administration"
-        s.Boxes.Run(Sub() f.btnSaveNewStaff.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNewStaff))
         Assert.Equal("Jane", CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Forename")))
         s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
         Assert.Equal("jdoe", f.txtUserName.Text)
         f.txtPassword.Text = "secret"
         f.cboxAccess.SelectedItem = "1"
         f.cboxCustType.SelectedItem = "End User"
-        s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
         ' (The server login the program then adds is SQL Server's CREATE LOGIN, which the stand-in
         ' does not give: its users all come in through Integrated Security.)
         Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
@@ -102,7 +102,7 @@ Public Class SystemOptionsJobs
         Assert.Equal("1", CStr(Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
         ' The trial's licence is for one user: with two enabled now, a further user is refused.
         n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
         Assert.Equal({"You have reached the Maximum amount of Users you can setup under your current License agreement."}, s.Boxes.Said.Skip(n))
 
         Dim admin = s.Main.UserId
@@ -135,7 +135,7 @@ Public Class SystemOptionsJobs
                                t.Stop()
                                d.tUser.Text = user
                                d.tPass.Text = password
-                               d.btnSwitch.PerformClick()
+                               SystemOptionsJobs.Click(d.btnSwitch)
                                If d.Visible Then d.Close()
                            End Sub
         t.Start()
@@ -153,13 +153,13 @@ Public Class SystemOptionsJobs
         For Each i In {1, 2}
             f.txtAlertCode.Text = "BK"
             f.txtAlertDesc.Text = "Backup finished"
-            s.Boxes.Run(Sub() Click(f.btnSaveNew))
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
         Next
         Dim alert = f.lviewSysAlerts.Items.Cast(Of ListViewItem)().Single()
         Assert.Equal("Backup finished", alert.SubItems(2).Text)
         alert.Selected = True
         f.lviewSystemUsers.Items.Cast(Of ListViewItem)().Single(Function(u) u.SubItems(1).Text = "System Administrator").Selected = True
-        s.Boxes.Run(Sub() Click(f.btnAssignUser))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAssignUser))
         Assert.Equal({"Save this System Alert?", "The System Alert has been Saved.", "This Code already Exists. Please Enter another one.",
                       "Assign this User to the Alert?", "The User was Assigned to the Alert."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERALERTS a JOIN s3SYSTEMALERTS t ON t.SYSID = a.sALERTTYPE WHERE a.sUSERID = ? AND t.sALERTCODE = ?", s.Main.UserId, "BK"))
@@ -177,7 +177,7 @@ Public Class SystemOptionsJobs
             f.txtOutletNo.Text = "7" : f.txtAccNo.Text = name.Substring(0, 4) : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
             f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
             f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
-            s.Boxes.Run(Sub() Click(f.btnAddNew))
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
         Next
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together.",
                       "The Outlet No already exists. Please check and re-enter."}, s.Boxes.Said.Skip(n))
@@ -195,12 +195,12 @@ Public Class SystemOptionsJobs
         f.TextEdit1.Text = "Acme Ltd" : f.MemoEdit1.Text = "1 High St" : f.TextEdit2.Text = "AB1 2CD" : f.TextEdit3.Text = "GB123"
         f.TextEdit4.Text = "0123" : f.TextEdit5.Text = "0124" : f.TextEdit6.Text = "info@acme.test" : f.TextEdit7.Text = "acme.test" : f.TextEdit8.Text = "4567"
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.SimpleButton1.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
         Assert.Equal("Update Info", f.SimpleButton1.Text)
         Assert.Equal({"Acme Ltd", "1 High St", "AB1 2CD", "GB123", "0123", "0124", "info@acme.test", "acme.test", "4567"},
                      {f.TextEdit1, f.MemoEdit1, f.TextEdit2, f.TextEdit3, f.TextEdit4, f.TextEdit5, f.TextEdit6, f.TextEdit7, f.TextEdit8}.Select(Function(t) t.Text))
         f.TextEdit4.Text = "0999"
-        s.Boxes.Run(Sub() f.SimpleButton1.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("0999", CStr(Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
@@ -212,7 +212,7 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmPDASetup)(m, m.bbiPDASetup)
         f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() Click(f.btnSetAsPDAUser))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsPDAUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.True(CBool(Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
@@ -226,7 +226,7 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmWebOrdSetup)(m, m.bbiWebSetup)
         f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() Click(f.btnSetAsWebUser))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsWebUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.True(CBool(Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal("True", CStr(Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
@@ -243,7 +243,7 @@ Public Class SystemOptionsJobs
             f.txtName.Text = "System Adm"
             PickInLookup("Name", "System Administrator", Sub() f.GetType().GetMethod("txtName_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.txtName, New KeyEventArgs(Keys.Enter)}))
             f.txtCreditLimit.Text = "1000" : f.txtAnnualAllow.Text = "5000"
-            s.Boxes.Run(Sub() Click(f.btnAddNew))
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
         Next
         Assert.Equal({"Are you sure you want to Add these New Details?",
                       "The staff member you are trying to add has already been added to the list. Please check."}, s.Boxes.Said.Skip(n))
@@ -260,7 +260,7 @@ Public Class SystemOptionsJobs
                                If d Is Nothing Then Return
                                t.Stop()
                                d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, column)) = value)
-                               d.btnOK.PerformClick()
+                               SystemOptionsJobs.Click(d.btnOK)
                            End Sub
         t.Start()
         s.Boxes.Run(stepToRun)
@@ -293,7 +293,7 @@ Public Class SystemOptionsJobs
             930001, "930002", "Sam", "Brown", "", "Retail", 1, 0, "", "False", 0, "True", "False", "False")
         Dim f = Screen(Of frmUserNew)(m, m.bbiUsers)
         f.lviewStaff.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "Brown").Selected = True
-        s.Boxes.Run(Sub() Click(f.btnNew))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnNew))
         Assert.Equal("New User Details for Sam Brown", f.lblUser.Text)
         Assert.Equal("sbrown", f.txtUsername.Text)
         Assert.Equal(0, f.cboxAccess.Items.Count)
@@ -308,13 +308,13 @@ Public Class SystemOptionsJobs
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.txtNewGroup.Text = "Sales"
-            s.Boxes.Run(Sub() f.btnAddNewGroup.PerformClick())
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewGroup))
         Next
         Assert.Equal({"The Group you are trying to Add already Exists. Please try again."}, s.Boxes.Said.Skip(n))
         f.GridViewGroups.FocusedRowHandle = 0
         Assert.Equal("Sales", CStr(f.GridViewGroups.GetRowCellValue(0, "Group Name")))
         f.cbAddUserToGroup.SelectedItem = "ADMIN"
-        s.Boxes.Run(Sub() f.btnAddUserToGroup.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddUserToGroup))
         Assert.Equal("System Administrator", CStr(f.GridViewUsersInGroup.GetRowCellValue(0, "Name")))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
@@ -346,7 +346,7 @@ Public Class SystemOptionsJobs
         f.txtCompNameKey.Text = "ACME-1234"
         f.txtSysVerKey.Text = "ABCD-EFGH-IJKL"
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btnActivate.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnActivate))
         Assert.Equal({"Are you sure you want to activate the product at this time?",
                       "The key provided doesn't appear to be legal. Please contact support."}, s.Boxes.Said.Skip(n))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM s3GBDBVARS WHERE iROW = 301"))
@@ -382,20 +382,21 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmCurrency)(m, m.bbiCurr)
         Dim n = s.Boxes.Said.Count
         f.txtCurrName.Text = "Euro" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.15"
-        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1.15, CDbl(Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
         Assert.Equal(2, f.GridViewCurr.RowCount)
         f.txtCurrName.Text = "Euro Again" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.2"
-        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Equal({"A Currency with the Abbreviation you are trying to add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         f.txtVATCode.Text = "L" : f.txtVATValue.Text = "5" : f.txtVATDesc.Text = "Low Rate"
-        s.Boxes.Run(Sub() Click(f.btnAddNewVAT))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewVAT))
         Assert.Equal(5.0, CDbl(Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
         Assert.Equal(3, f.GridViewVAT.RowCount)
     End Sub
 
-    ' Clicks a control as a user does, or one that the edition hides as its Click would.
+    ' Clicks a control as its Click does (also one the edition hides; Windows Forms' PerformClick
+    ' skips a control that is hidden, or when another control's validation holds the focus).
     Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
@@ -499,11 +500,11 @@ Public Class SystemOptionsCrmJobs
         f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
         Dim n = s.Boxes.Said.Count
         For Each code In {"IE", "UK"}
-            s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code)
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cHOMECODE", False)
         Next
-        s.Boxes.Run(Sub() f.btnSaveNew.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
         Assert.Equal({"Save the New Table Information?", "Some information was not saved as it already exists within the Table. Please check."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
@@ -532,9 +533,9 @@ Public Class SystemOptionsCrmJobs
         f.txtTaskDesc.Text = "Post the brochure"
         f.ComboBoxEdit1.SelectedItem = "1 Day"
         f.txtStartDelay.Text = "0"
-        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
         f.txtTaskName.Text = "Send brochure"
-        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
         Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
