@@ -61,7 +61,7 @@ CREATE TABLE [dbo].[AGDOCEXTENSIONS] (
 GO
 CREATE TABLE [dbo].[agDOCUMENTSTORE] (
   [bCurrentVer] bit NULL, [docCategory] nvarchar(255) NULL, [docType] nvarchar(255) NULL, [iSOVer] int NULL,
-  [linkID] int NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
+  [linkID] nvarchar(255) NULL, [progName] nvarchar(255) NULL, [rDocument] image NULL, [refNum] nvarchar(255) NULL,
   [Revision] int NULL, [rNAME] nvarchar(255) NULL, [SYSDOCUMENTSTOREID] int NULL, [uploadDate] datetime NULL,
   [userID] int NULL)
 GO
@@ -221,7 +221,7 @@ GO
 CREATE TABLE [dbo].[agMACHINES] (
   [CapFri] float NULL, [CapMon] float NULL, [CapSat] float NULL, [CapSun] float NULL, [CapThur] float NULL,
   [CapTue] float NULL, [CapWed] float NULL, [sALERTFLAG] bit NULL, [sALERTLIMIT] float NULL,
-  [sCAPACITY] float NULL, [sGROUPID] int NULL, [sMNAME] nvarchar(255) NULL, [sSYSMACHINES] int NULL,
+  [sCAPACITY] bit NULL, [sGROUPID] int NULL, [sMNAME] nvarchar(255) NULL, [sSYSMACHINES] int NULL,
   [sUSEWEEKEND] bit NULL, [sweekcapacity] float NULL)
 GO
 CREATE TABLE [dbo].[agMATERIALTEXTURES] (
@@ -513,7 +513,7 @@ CREATE TABLE [dbo].[agSTOCKSUBTYPES] (
 GO
 CREATE TABLE [dbo].[agSTOCKTRANSACTION] (
   [sysSTOCKTRANSACTION] int NULL, [allocQTYA] int NULL, [allocQTYB] int NULL, [CRID] int NULL,
-  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] int NULL, [MOVETYPE] int NULL,
+  [currQTYA] int NULL, [currQTYB] int NULL, [dDATE] datetime NULL, [ID] nvarchar(255) NULL, [MOVETYPE] int NULL,
   [ordQTYA] int NULL, [ordQTYB] int NULL, [QTY] float NULL, [STOCKID] int NULL, [unAllocQTYA] int NULL,
   [unAllocQTYB] int NULL, [USERID] int NULL)
 GO
@@ -783,10 +783,10 @@ CREATE TABLE [dbo].[s3ITHELPDESKJOBTASKS] (
   [SYSID] int NULL, [JOBID] int NULL, [TASKID] int NULL)
 GO
 CREATE TABLE [dbo].[s3ITHELPDESKJOBTYPE] (
-  [SYSID] int NULL, [hJOBTYPE] int NULL, [hTYPE] nvarchar(255) NULL)
+  [SYSID] int NULL, [hJOBTYPE] nvarchar(255) NULL, [hTYPE] int NULL)
 GO
 CREATE TABLE [dbo].[s3ITHELPDESKPRIORITY] (
-  [SYSID] int NULL, [hDAYS] int NULL, [hPRIORITY] int NULL, [hTYPE] int NULL)
+  [SYSID] int NULL, [hDAYS] int NULL, [hPRIORITY] nvarchar(255) NULL, [hTYPE] int NULL)
 GO
 CREATE TABLE [dbo].[s3ITHELPDESKSTATUS] (
   [SYSID] int NULL, [hSTATUS] nvarchar(255) NULL)
@@ -795,7 +795,7 @@ CREATE TABLE [dbo].[s3ITHELPDESKSYSTEM] (
   [SYSID] int NULL, [hSYSTEM] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[s3ITHELPDESKSYSTEMTYPE] (
-  [SYSID] int NULL, [hSYSTEMTYPE] int NULL)
+  [SYSID] int NULL, [hSYSTEMTYPE] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[s3ITHELPDESKTASKS] (
   [SYSID] int NULL, [hTASKS] nvarchar(255) NULL)
@@ -1396,4 +1396,11 @@ GO
 CREATE PROCEDURE [dbo].[s3SPAVGPARTS] AS
 SELECT ISNULL(CAST(ROUND(AVG(BOMS.PARTS), 0) AS int), 0) AS AVGPARTS
 FROM (SELECT SUM(ISNULL(bQTY, 0)) AS PARTS FROM s3BILLOFMATERIALS WHERE bCHILD <> bSTOCKID GROUP BY bSTOCKID) AS BOMS
+GO
+CREATE PROCEDURE [dbo].[s3SPRANKCOLORS] AS
+SELECT s3COLOURS.SYSID, s3COLOURS.cNAME, SUM(s3SAWLIST.QTY) AS RANK, s3COLOURS.cCOLOR, CAST(NULL AS int) AS COLLINK
+FROM s3SAWLIST INNER JOIN s3COLOURS ON s3SAWLIST.COLOUR = s3COLOURS.SYSID
+WHERE ISNULL(s3SAWLIST.CUTSTATUS, 0) <> 3
+GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR
+ORDER BY RANK DESC
 GO
