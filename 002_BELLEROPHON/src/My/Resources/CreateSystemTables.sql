@@ -17,10 +17,10 @@ CREATE TABLE [dbo].[agCAPFORECAST] (
   [sTAGGEDVIEW] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[AGCOMPANYINFORMATION] (
-  [ICOMPANYLOGO] image NULL, [ICOMPANYNUMBER] int NULL, [IFAXNUMBER] nvarchar(255) NULL,
-  [ITELNUMBER] nvarchar(255) NULL, [IVATCODE] nvarchar(255) NULL, [SCOMPANYADDRESS] nvarchar(max) NULL,
-  [SCOMPANYNAME] nvarchar(255) NULL, [SCOMPANYPOSTCODE] nvarchar(255) NULL, [SEMAIL] nvarchar(max) NULL,
-  [SURL] nvarchar(255) NULL, [SYSCOMPANYID] int NULL)
+  [SYSCOMPANYID] int NULL, [SCOMPANYNAME] nvarchar(255) NULL, [SCOMPANYADDRESS] nvarchar(max) NULL,
+  [SCOMPANYPOSTCODE] nvarchar(255) NULL, [ICOMPANYLOGO] image NULL, [IVATCODE] nvarchar(255) NULL,
+  [ITELNUMBER] nvarchar(255) NULL, [IFAXNUMBER] nvarchar(255) NULL, [SEMAIL] nvarchar(max) NULL,
+  [SURL] nvarchar(255) NULL, [ICOMPANYNUMBER] int NULL)
 GO
 CREATE TABLE [dbo].[agCRMAudit] (
   [sysCRMAudit] int NULL, [action] nvarchar(255) NULL, [recordID] int NULL, [tableName] nvarchar(255) NULL,
@@ -988,7 +988,7 @@ CREATE TABLE [dbo].[s3PURCHASINGAUTH] (
 GO
 CREATE TABLE [dbo].[s3PURCHASINGPOWER] (
   [SYSID] int NULL, [ANNUALSPEND] float NULL, [CREDITLIMIT] float NULL, [ONSTOP] nvarchar(255) NULL,
-  [STAFFID] int NULL)
+  [STAFFID] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[s3RANGECATTYPES] (
   [SYSID] int NULL, [rCODE] nvarchar(255) NULL, [rDESCRIPTION] nvarchar(max) NULL)
