@@ -242,7 +242,7 @@ Partial Public Class frmCustServJobs
             myRow = gridviewJobs.FocusedRowHandle
             myUpdateRow = gridviewJobs.FocusedRowHandle
             gridviewJobs.FocusedRowHandle = myUpdateRow
-            If comboboxEstDate.EditValue = "" Then
+            If comboboxEstDate.Text = "" Then
                 Call DisplayJobInfo()
             End If
         Else

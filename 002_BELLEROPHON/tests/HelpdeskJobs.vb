@@ -115,6 +115,81 @@ Public Class HelpdeskJobs
         Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
     End Sub
 
+    ' A customer as Customers' own Save New writes it: every text box saved, blank ones as ''.
+    Private Sub AddCustomer(ByVal sysId As Integer, ByVal no As Integer, ByVal name As String, ByVal address As String)
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            sysId, no, name, "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
+        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
+                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(sysId + 1), sysId, address, "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
+    End Sub
+
+    ' The row of a Help Desk job in the jobs grid, by its description.
+    Private Shared Function JobRow(ByVal jobs As frmCustServJobs, ByVal desc As String) As Integer
+        Return Enumerable.Range(0, jobs.gridviewJobs.RowCount).Where(Function(i) CStr(jobs.gridviewJobs.GetRowCellValue(i, "Job Desc")) = desc).DefaultIfEmpty(-1).First()
+    End Function
+
+    ' Help Desk: a job logged for a customer (once without an assignee, which Add refuses), later
+    ' given to another user of the department with a new status, then completed: Update, the
+    ' boxes, Save Changes, OK. The completed job gets its close date and leaves the list.
+    <Fact>
+    Public Sub HelpDeskAssignsMovesOnAndClosesACustomersJob()
+        Dim page = OpenFresh("Help Desk", "Help Desk")
+        Dim cs = Session.Find(Of frmCustServ)(page)
+        Dim jobs = Session.Find(Of frmCustServJobs)(page)
+        AddCustomer(900101, 77, "Bolt Ltd", "2 Mill Rd")
+        ' a second user of the department, as Maintenance's Add User writes it
+        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iUSERID = ?", s.Main.UserId).Fields("iDEPTID").Value)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900110, "BB", "Bob", "Brown")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900111, "Bob", "Brown", dept, 0, "BB", 900110, "False")
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        jobs.radiogroupRequest.SelectedIndex = 1
+        jobs.lookupNo.EditValue = 77
+        Assert.Equal("Bolt Ltd", jobs.lookupName.Text)
+        jobs.comboboxPriority.SelectedItem = "MEDIUM"
+        jobs.txtJobDesc.Text = "Boiler leaking"
+        jobs.memoNotes.Text = "Under the stairs"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal({"The 'Assigned To' is not filled in. Please check."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("Add", cs.barbttnNew.Caption)
+        jobs.comboboxAssigned.SelectedItem = "System Administrator"
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Dim saved = Function(column As String) Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
+        Assert.Equal({"Customer", "77"}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
+
+        ' later, from Help Desk opened again: assign it to Bob and mark it being actioned
+        page = OpenFresh("Help Desk", "Help Desk")
+        cs = Session.Find(Of frmCustServ)(page)
+        jobs = Session.Find(Of frmCustServJobs)(page)
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
+        s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
+        Assert.Equal("Save Changes", cs.barbttnNew.Caption)
+        jobs.comboboxAssigned.SelectedItem = "Bob Brown"
+        jobs.comboboxStatus.SelectedItem = "BEING ACTIONED"
+        n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        ' (with no mail server set up, nor an address for Bob, the emails are not sent)
+        Assert.Equal({"Save Changes To Job?", "Error sending Confirmation email to Bolt Ltd.", "Bob Brown doesn't have an Email Address."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Assert.Equal("900110", CStr(saved("iASSIGNEDTO")))
+        Assert.Equal("BEING ACTIONED", CStr(Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
+        Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
+
+        ' close it
+        jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
+        s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
+        jobs.comboboxStatus.SelectedItem = "COMPLETED"
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal(Today, CDate(saved("DCLOSEDATE")).Date)
+        Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
+    End Sub
+
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
     <Fact>
     Public Sub HelpDeskPagesOpen()
@@ -131,19 +206,13 @@ Public Class HelpdeskJobs
     ' Customers shows the first customer with its address and the number of customers.
     <Fact>
     Public Sub CustomersShowsTheFirstCustomer()
-        ' as Customers' own Save New writes them: every text box saved, blank ones as ''
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900004, 1, "Acme Ltd", "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
-        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
-                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(900005), 900004, "1 High St", "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
+        AddCustomer(900004, 1, "Acme Ltd", "1 High St")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Acme Ltd", f.txtCustName.Text)
         Assert.Equal("1 High St", f.txtAdd1.Text)
-        Assert.Equal("Customer Records (1)", f.lblCustCount.Text)
+        Assert.Equal("Customer Records (" & CStr(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
     End Sub
 
     ' System Options opens as a tab with the trial's own items (the licence hides the others), and

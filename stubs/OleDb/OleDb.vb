@@ -249,6 +249,9 @@ Namespace Global.System.Data.OleDb
             If table Is Nothing OrElse table.Columns.Count = first Then Return count
             Dim names = TSql.Names(c.Connection, SelectCommand.CommandText, table.Columns.Cast(Of DataColumn)().Skip(first).Select(Function(x) x.ColumnName).ToArray())
             For i = 0 To names.Length - 1
+                ' (by way of another name: Mono's column collection keeps the old key when only the case
+                ' changes, and DataTable.Merge then adds the column a second time)
+                table.Columns(first + i).ColumnName = Guid.NewGuid().ToString("N")
                 table.Columns(first + i).ColumnName = names(i)
             Next
             Return count

@@ -423,6 +423,15 @@ Namespace DevExpress.XtraEditors
             MyBase.SetVisibleCore(value)
             If value AndAlso Not TopLevel AndAlso Parent Is Nothing AndAlso Not IsHandleCreated Then CreateControl()
         End Sub
+
+        ' Such a form loads once: Mono makes its window again when it is given its parent, and would
+        ' raise Load a second time.
+        Private mLoaded As Boolean
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If mLoaded AndAlso Not TopLevel Then Return
+            mLoaded = True
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
     Public Class XtraUserControl
