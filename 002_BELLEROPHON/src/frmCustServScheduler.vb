@@ -14,7 +14,8 @@ Public Class frmCustServScheduler
     Public mySchedFilter As String = ""
 
     ''' <summary>
-    ''' Reloads the grid and the calendar for myDeptID and mySchedFilter.
+    ''' Reloads the grid and the calendar for myDeptID, mySchedFilter and the Help Desk ribbon's
+    ''' filter (myMain.sFilterString, which Filter Jobs and Clear Filters set).
     ''' </summary>
     Public Sub LoadForm()
         Dim sSQL As String = "SELECT agHELPDESKJOBS.iJOBNO AS [Job No], agHELPDESKJOBS.sREQTYPE AS [Request Type], "
@@ -25,7 +26,7 @@ Public Class frmCustServScheduler
         sSQL &= "agHELPDESKPRIORITY ON agHELPDESKJOBS.iPRIORITY = agHELPDESKPRIORITY.SYSHELPDESKPRIORITY LEFT OUTER JOIN "
         sSQL &= "agHELPDESKSTATUS ON agHELPDESKJOBS.iSTATUS = agHELPDESKSTATUS.SYSHELPDESKSTATUS "
         sSQL &= "WHERE agHELPDESKJOBS.iDEPTID = ? AND agHELPDESKSTATUS.sSTATUS <> 'COMPLETED' AND agHELPDESKSTATUS.sSTATUS <> 'CANCELLED'"
-        sSQL &= mySchedFilter & " ORDER BY agHELPDESKJOBS.dESTCOMPDATE, agHELPDESKJOBS.iJOBNO"
+        sSQL &= mySchedFilter & If(myMain Is Nothing, "", myMain.sFilterString) & " ORDER BY agHELPDESKJOBS.dESTCOMPDATE, agHELPDESKJOBS.iJOBNO"
         Try
             Dim myDA As New OleDb.OleDbDataAdapter(sSQL, myDad.myOleConnection)
             myDA.SelectCommand.Parameters.AddWithValue("?", myDeptID)

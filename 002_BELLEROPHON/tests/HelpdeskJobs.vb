@@ -190,6 +190,29 @@ Public Class HelpdeskJobs
         Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
     End Sub
 
+    ' Help Desk's schedule shows the department's open jobs on their completion dates; the ribbon's
+    ' SLA filter (Filter Jobs) narrows it to the urgent job, and Clear Filters shows both again.
+    <Fact>
+    Public Sub HelpDeskScheduleFollowsTheRibbonFilters()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        ' two jobs as Help Desk's Add writes them
+        For Each j In {({"900201", "501", "URGENT", "Server down"}), ({"900202", "502", "LOW", "New mouse"})}
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+                "SELECT ?, ?, 1, 1, GETDATE() + 2, SYSHELPDESKPRIORITY, GETDATE(), '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = 'OPEN'), GETDATE(), '10:00:00', 'Staff', 'False', ? FROM agHELPDESKPRIORITY WHERE sPRIORITY = ?",
+                j(0), j(1), j(0), cs.myDeptID, j(3), j(2))
+        Next
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(2))
+        Dim sched = DirectCast(cs.tbMain.TabPages(2).Controls(0), frmCustServScheduler)
+        Dim shown = Function() sched.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject).Where(Function(t) t.StartsWith("Job 50")).OrderBy(Function(t) t).ToList()
+        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+        Assert.Equal(Today.AddDays(2), sched.SchedulerStorage1.Appointments.Items.First(Function(a) a.Subject = "Job 501: Server down").Start)
+        cs.comboBoxRibbonPriority.EditValue = "URGENT"
+        s.Boxes.Run(Sub() cs.bttnFilterJobs.PerformClick())
+        Assert.Equal({"Job 501: Server down"}, shown())
+        s.Boxes.Run(Sub() cs.bttnClearFilters.PerformClick())
+        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+    End Sub
+
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
     <Fact>
     Public Sub HelpDeskPagesOpen()
