@@ -160,6 +160,33 @@ Public Class CrmJobs
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
+    ' My CRM Alerts lists the open tasks assigned to the user, with their customer; the details of
+    ' the one clicked show below the list.
+    <Fact>
+    Public Sub MyCrmAlertsListsTheUsersOpenTasks()
+        Dim f = NewCustomer("Alert Co", "Trade")
+        Dim staff = CInt(Sql("SELECT SYSID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("SYSID").Value)
+        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus, sNotes) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?, ?)",
+            9201, 1, staff, CInt(f.lblSYSID.Text), staff, "Open", "Ask about the order")
+        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
+            9202, 9201, staff, "Call back", "Open", 0)
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
+            p.Dispose()
+        Next
+        Dim n = s.Boxes.Said.Count
+        Dim page = s.Open("User Options", "My CRM Alerts")
+        Assert.Equal("My CRM Alerts", page.Text)
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim v = Session.Find(Of frmViewTasks)(page)
+        Dim row = Enumerable.Range(0, v.GridView1.RowCount).Single(Function(i) CStr(v.GridView1.GetRowCellValue(i, "Customer")) = "Alert Co")
+        Assert.Equal("Call back", CStr(v.GridView1.GetRowCellValue(row, "Task Name")))
+        Assert.Equal("Open", CStr(v.GridView1.GetRowCellValue(row, "Status")))
+        v.GridView1.FocusedRowHandle = row
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
+        Assert.Equal("Call back", v.txtTaskName.Text)
+        Assert.Equal("Ask about the order", v.txtTaskNotes.Text)
+    End Sub
+
     ' Campaigns is a beta screen: the program opens it only for three server names of its own.
     <Fact>
     Public Sub CampaignsIsRefusedAsABetaScreen()
