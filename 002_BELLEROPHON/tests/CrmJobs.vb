@@ -139,6 +139,25 @@ Public Class CrmJobs
         Assert.Equal("Call back" & vbCrLf & "Task Co", c.SchedulerStorage1.Appointments.Items.Single().Subject)
     End Sub
 
+    ' Assign Task on a customer with no role asks for a role first; once it has one, Cancel on the
+    ' Assign Task page closes the page.
+    <Fact>
+    Public Sub AssignTaskWantsARoleAndCancelClosesItsPage()
+        Dim f = NewCustomer("Cancel Co", "Trade")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Assert.Equal({"You need to add some roles first."}, s.Boxes.Said.Skip(n))
+        Dim pages = Function() f.tcCustomers.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToList()
+        Assert.DoesNotContain("Assign Task", pages())
+        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9301, CInt(f.lblSYSID.Text), 1, 1, 1)
+        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
+        s.Boxes.Run(Sub() a.btCancel.PerformClick())
+        Assert.DoesNotContain("Assign Task", pages())
+        Assert.True(a.IsDisposed)
+    End Sub
+
     ' View Tasks lists the customer's open task; Yes (done) on it closes it and its alert.
     <Fact>
     Public Sub ViewTasksListsAndClosesTheCustomersTask()

@@ -282,9 +282,10 @@ Partial Public Class frmCRMCustomers
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssTasks.Click
-        ' Needs a focused data row in GridView1. Column 0 is passed as roleID and column 1 as
-        ' roleName.
+        ' Column 0 of the focused role is passed as roleID and column 1 as roleName. A customer
+        ' with no role gets the message of the other Assign Task button (frmTaskAssign).
         Dim row As DataRow = GridView1.GetDataRow(GridView1.FocusedRowHandle)
+        If row Is Nothing Then s3GBCode.cMsgBoxOK("OK", "You need to add some roles first.", "Error", True, True) : Exit Sub
         Dim sysID As Integer = row(0)
         Dim role As String = CStr(row(1))
         Dim myForm As New frmAssignTasks
@@ -318,6 +319,8 @@ Partial Public Class frmCRMCustomers
         myTab.Controls.Clear()
         myTab.Controls.Add(myForm)
         myTab.Text = "Assign Task"
+        ' the page that frmAssignTasks' Cancel looks for
+        myTab.Name = "AssignTask"
         tcCustomers.TabPages.Add(myTab)
         tcCustomers.SelectedTab = myTab
     End Sub
