@@ -241,7 +241,7 @@ Public Class StockJobs
     ' current level, the location's count and the stock transactions follow.
     <Fact>
     Public Sub StockBookInOutMovesTheLevels()
-        StockItemWithARange(920000, "SHELF1", "Classic")
+        StockItemWithARange(7920000, "SHELF1", "Classic")
         Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
         f.txtCodeSearch.Text = "SHELF1"
         Press(f.txtCodeSearch)
@@ -257,8 +257,8 @@ Public Class StockJobs
         f.txtQty.Value = -2
         Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 920000))
-        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 920000)
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
+        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
         Dim moves As New List(Of String)
         While Not rs.EOF
             moves.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
@@ -271,11 +271,11 @@ Public Class StockJobs
     ' search by user name finds them.
     <Fact>
     Public Sub StockTransactionsListsTheMoves()
-        StockItemWithARange(930000, "RAIL1", "Modern")
-        For Each m In {New With {.Id = 930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
+        StockItemWithARange(7930000, "RAIL1", "Modern")
+        For Each m In {New With {.Id = 7930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 7930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
             ' as logTransaction writes a move
             Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
-                m.Id, 930000, 930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
+                m.Id, 7930000, 7930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
         Next
         Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
         f.rdSearchBy.SelectedIndex = 3
@@ -292,13 +292,13 @@ Public Class StockJobs
     <Fact>
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
         ' a made-in item in one colour, 5 of it at a location, as Stock Records and Book In/Out write them
-        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 950001, "YARD", 2, "B", "1")
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 7950001, "YARD", 2, "B", "1")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
-            950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 950003, 950003, "PLINTH1", "Plinth")
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 950004, 950003, 950002)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 950005, 950003, 950002)
-        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 950006, 950003, 950002, 950001)
+            7950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 7950003, 7950003, "PLINTH1", "Plinth")
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
         Dim page = OpenFresh(Stock, "Stock Take")
         Dim f = Session.Find(Of frmStockTake)(page)
         f.tcStockTake.SelectedTab = f.tbCreate
@@ -318,8 +318,8 @@ Public Class StockJobs
         Assert.Equal("PLINTH1", CStr(row.Cells("Our Code").Value))
         row.Cells(7).Value = 3
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, Saying(Sub() f.btUpdate.PerformClick()))
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 950006))
-        Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 950005))
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 7950006))
+        Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 7950005))
         ' (the program keeps one Stock Take tab, and lists the day's takes: a later test starts afresh)
         page.Dispose()
         Sql("DELETE FROM s3STOCKTAKEDETAIL WHERE sTAKEID IN (SELECT SYSID FROM s3STOCKTAKE WHERE sTAKENAME = ?)", "Yard count")
@@ -330,7 +330,7 @@ Public Class StockJobs
     ' catalogues to the file a user names; with no catalogue ticked it asks for one.
     <Fact>
     Public Sub StockExportWritesTheItemsToAFile()
-        StockItemWithARange(960000, "WORKTOP1", "Country")
+        StockItemWithARange(7960000, "WORKTOP1", "Country")
         Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
         Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
         notRequired.Checked = False
@@ -345,8 +345,8 @@ Public Class StockJobs
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
         Dim lines = IO.File.ReadAllLines(file)
         Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
-        Assert.Contains("Country (960002),", lines(0))
-        Dim col = lines(0).Split(","c).ToList().IndexOf("Country (960002)")
+        Assert.Contains("Country (7960002),", lines(0))
+        Dim col = lines(0).Split(","c).ToList().IndexOf("Country (7960002)")
         Dim item = lines.Single(Function(l) l.StartsWith("WORKTOP1,")).Split(","c)
         Assert.Equal({"WORKTOP1", "WORKTOP1 item", "Type of WORKTOP1"}, item.Take(3))
         Assert.Equal("20", item(col))
@@ -359,14 +359,14 @@ Public Class StockJobs
     <Fact>
     Public Sub SupplierStockImportAddsTheFilesItems()
         ' the supplier and range as Suppliers and Ranges write them, and a stock type
-        Supplier(970001, "IMP01", "Import Supplies")
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 970002, "Shaker", "SHK")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 970003, "97", "Doors")
+        Supplier(7970001, "IMP01", "Import Supplies")
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
-            "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Shaker,False,,False,",
-            "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Shaker,False,,False,"})
+            "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
+            "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
         Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
         Assert.Equal({"You haven't selected a Stock File to Import."}, Saying(Sub() f.btnAddProds.PerformClick()))
         WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
@@ -377,8 +377,8 @@ Public Class StockJobs
         Assert.Contains("Codes Skipped: 1", said.Last())
         Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
         Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
-        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 970002))
-        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 970001))
+        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 7970002))
+        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 7970001))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
         IO.File.Delete(file)
     End Sub
@@ -388,14 +388,14 @@ Public Class StockJobs
     ' gains the stock it had on order.
     <Fact>
     Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
-        StockItemWithARange(980000, "HINGE9", "Standard")
+        StockItemWithARange(7980000, "HINGE9", "Standard")
         ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
-        Supplier(980010, "HGS", "Hinge Supplies")
+        Supplier(7980010, "HGS", "Hinge Supplies")
         Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            980011, 6001, 980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+            7980011, 6001, 7980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
-            980012, 6001, "HG-9", "Hinge 9", 980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 980004)
+            7980012, 6001, "HG-9", "Hinge 9", 7980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
 
         Dim page = OpenFresh("Goods In", "Delivery Notes")
         Dim f = Session.Find(Of frmGoodsIn)(page)
@@ -414,7 +414,7 @@ Public Class StockJobs
         Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
-        Assert.Equal("980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+        Assert.Equal("7980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -424,12 +424,12 @@ Public Class StockJobs
         Dim no As New MessageBoxes(2)   ' no labels printed
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
-        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 980012)))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 980012))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 980011))
-        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 980004)
+        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
-        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 980000))
+        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 7980000))
         page.Dispose()   ' (the program keeps one Delivery Notes tab: a later test starts afresh)
     End Sub
 
@@ -437,12 +437,12 @@ Public Class StockJobs
     ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
     <Fact>
     Public Sub StockValuationsFollowTheLevel()
-        StockItemWithARange(990000, "PANEL9", "Panel")
+        StockItemWithARange(7990000, "PANEL9", "Panel")
         ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
-        Supplier(990010, "PNL", "Panel Supplies")
-        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 990011, 990010, 990002, 990000)
+        Supplier(7990010, "PNL", "Panel Supplies")
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 7990011, 7990010, 7990002, 7990000)
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
-            990012, 990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 990003)
+            7990012, 7990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 7990003)
         Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
         f.txtStockSearch.Text = "PANEL9"
         Dim value = Function()
@@ -452,7 +452,7 @@ Public Class StockJobs
                         Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
                     End Function
         Assert.Equal("Panel|0|Current level zero.", value())
-        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 990004)   ' as Book In/Out leaves it
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
         Assert.Equal("Panel|40|", value())
         f.txtStockSearch.Text = "NOSUCH"
         Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
@@ -462,11 +462,11 @@ Public Class StockJobs
     ' order (its number and the supplier's reference).
     <Fact>
     Public Sub ExpectedDeliveriesShowTodaysOrders()
-        Supplier(985010, "EXP", "Expected Supplies")
+        Supplier(7985010, "EXP", "Expected Supplies")
         ' an ordered purchase order due today, as Purchasing leaves it
         Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            985011, 6101, 985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+            7985011, 6101, 7985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
         Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
         Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
         Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
@@ -477,8 +477,7 @@ Public Class StockJobs
     ' with no name is refused.
     <Fact>
     Public Sub RouteMaintenanceAddsARouteType()
-        ' the default machine group, as Machine Management writes it
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 986001, "Cutting", "")
+        DefaultMachineGroup(7986001, "Cutting")
         Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
         Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
@@ -487,34 +486,35 @@ Public Class StockJobs
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
-        Assert.Equal("Cutting", CStr(v.GetRowCellValue(row, "Group")))
-        Assert.Equal("986001", Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge"))
+        Dim group = Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
+        Assert.Equal(DefaultGroupId(), group)
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
         ' (Manufacturing's tests in this session count the machine groups: the group goes again)
-        Sql("DELETE FROM agROUTETYPETYPES WHERE GROUPID = ?", "986001")
-        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 986001)
+        Sql("DELETE FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 7986001)
     End Sub
 
     ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
         ' a customer type as Divisions/Customer Types writes it
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 988001, "TRD", "Trade")
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 7988001, "TRD", "Trade counter")
         Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
-        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade")
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
         Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
-        Assert.Contains("Trade", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
+        Assert.Contains("Trade counter", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
         Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
         ' (other tests of this session count the customer types: the type goes again)
-        Sql("DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID = ?", 988001)
-        Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 988001)
+        Sql("DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID = ?", 7988001)
+        Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 7988001)
     End Sub
 
     ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
     ' one with a field left empty is refused.
     <Fact>
     Public Sub RoutesAddsARouteStage()
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 989001, "Edging", "")
+        DefaultMachineGroup(7989001, "Edging")
         Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
         f.tbRoute.Text = "Edge band"
         f.tbCode.Text = "EB1"
@@ -523,10 +523,10 @@ Public Class StockJobs
         Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
-        Assert.Equal("Edging", stage.SubItems(4).Text)
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
         ' (Manufacturing's tests in this session count the machine groups: the group goes again)
-        Sql("DELETE FROM s3ROUTESTAGES WHERE rGROUPID = ?", 989001)
-        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 989001)
+        Sql("DELETE FROM s3ROUTESTAGES WHERE rROUTECODE = ?", "EB1")
+        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 7989001)
     End Sub
 
     ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
@@ -543,6 +543,18 @@ Public Class StockJobs
         Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
+
+    ' A default machine group, as Machine Management writes it, unless the session has one already.
+    Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
+        If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
+            Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
+        End If
+    End Sub
+
+    ' The default machine group the route screens take: the first of the default ones by name, last first.
+    Private Function DefaultGroupId() As String
+        Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
+    End Function
 
     ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
     Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
