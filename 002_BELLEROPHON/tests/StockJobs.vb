@@ -544,6 +544,37 @@ Public Class StockJobs
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
 
+    ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
+    ' ticked details of the supplier's code: its description, retail and commercial costs and the
+    ' range's list price.
+    <Fact>
+    Public Sub UpdateProductsUpdatesTheSuppliersPrices()
+        StockItemWithARange(7991000, "KNOB3", "Brass")
+        Supplier(7991010, "KNB", "Knob Supplies")
+        ' the supplier's code for the item, as the Stock Records supplier tab writes it
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+            7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & s.Main.UserId & ".csv")
+        IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
+        Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
+        WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        Assert.Equal(file, f.tbFileName.Text)
+        s.Boxes.Run(Sub() f.Button1.PerformClick())
+        Assert.Equal("K-3", CStr(f.dgvImp.Rows(0).Cells("SUPPCODE").Value))
+        For Each c In {f.cbUseSuppID, f.cbDesc, f.cbRetail, f.cbComm, f.cbList}
+            c.Checked = True
+        Next
+        Dim said = Saying(Sub() f.Button2.PerformClick())
+        Assert.Equal("Are you Sure you want to Update the Supplier Information?", said.First())
+        ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
+        ' reads, ends the run with the program's "Problem with update", as it would on Windows)
+        Assert.StartsWith("Problem with update", said.Last())
+        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE SYSID = ?", 7991011)
+        Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
+        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE SYSID = ?", 7991003))
+        IO.File.Delete(file)
+    End Sub
+
     ' A default machine group, as Machine Management writes it, unless the session has one already.
     Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
         If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
