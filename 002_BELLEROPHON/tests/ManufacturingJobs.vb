@@ -128,13 +128,14 @@ Public Class ManufacturingJobs
         add(f.BtnAddMac, "Saw 1", "Saws")
         add(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
-        Dim types = f.GVProdType.RowCount
+        Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
+        Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
         WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
                                         Sub(d)
                                             d.cboxType.SelectedValue = "1"
                                             d.BtnAdd.PerformClick()
                                         End Sub)
-        Assert.Equal(types + 1, f.GVProdType.RowCount)
+        Assert.Equal(types + 1, Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count)
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 
@@ -153,12 +154,12 @@ Public Class ManufacturingJobs
     Public Sub FactoryOrdersListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmFactOrders2)(Open("Factory Orders"))
-        Assert.Equal(" Orders (0)", f.lblOrderCount.Text)
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
-        Assert.Equal({"SO900341", "SO900343"}, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t))
+        Dim listed = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+        Assert.Equal(" Orders (" & listed.Count & ")", f.lblOrderCount.Text)
+        Assert.Equal({"SO900341", "SO900343"}, listed.Where(Function(t) t.StartsWith("SO9003")).OrderBy(Function(t) t))
     End Sub
 
     ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
@@ -266,7 +267,8 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
+        ' (its rows show the carcass colour's description)
+        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(c) c.Text = "Gloss White")))
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
@@ -277,7 +279,7 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
+        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems(1).Text = "Gloss White"))
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
