@@ -111,9 +111,9 @@ Public MustInherit Class AnalysisHrItSteps
 
 End Class
 
-<Collection("Helpdesk")>
 Public Class AnalysisHrItJobs
     Inherits AnalysisHrItSteps
+    Implements IClassFixture(Of HelpdeskSession)
 
     Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
         MyBase.New(s, out)
@@ -350,9 +350,9 @@ End Class
 
 ' HR & Training works the staff roles of the C.R.M. (frmCustRole), whose tables only the C.R.M.
 ' edition's database has: its jobs are tried on that database.
-<Collection("CRM")>
 Public Class HrJobs
     Inherits AnalysisHrItSteps
+    Implements IClassFixture(Of CrmSession)
 
     Public Sub New(ByVal s As CrmSession, ByVal out As ITestOutputHelper)
         MyBase.New(s, out)

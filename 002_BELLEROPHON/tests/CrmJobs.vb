@@ -1,7 +1,7 @@
 ' Jobs of the CRM trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it: the
 ' C.R.M group's CRM Customers (with the buttons of its customer screen) and Campaigns.
-<Collection("CRM")>
 Public Class CrmJobs
+    Implements IClassFixture(Of CrmSession)
     Private ReadOnly s As CrmSession
     Private Shared seeded As frmBellerophon
 

@@ -4,8 +4,8 @@ Imports Xunit.Abstractions
 
 ' Jobs of the Finance group, the Purchasing menu and the Dispatch group (see ../shared/notes/jobs.md),
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
-<Collection("Helpdesk")>
 Public Class FinanceJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
     Private ReadOnly out As ITestOutputHelper
 

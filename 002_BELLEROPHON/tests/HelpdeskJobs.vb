@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it:
 ' the User Options, Reporting and Help Desk groups, the application menu and the main window's own.
-<Collection("Helpdesk")>
 Public Class HelpdeskJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)

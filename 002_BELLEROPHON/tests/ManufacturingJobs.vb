@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the Manufacturing group (see ../shared/notes/jobs.md), each opened by clicking its link as
 ' a user does; the trial hides the group, so the link is clicked on the navigation bar itself.
-<Collection("Helpdesk")>
 Public Class ManufacturingJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Private Shared seeded As frmBellerophon

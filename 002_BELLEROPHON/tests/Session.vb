@@ -10,7 +10,7 @@ Public MustInherit Class Session
     Public ReadOnly Boxes As New MessageBoxes()
 
     Protected Sub New(ByVal helpdesk As Boolean, ByVal crm As Boolean)
-        Dim db = If(crm, "bellcrm", "bellhd") & DateTime.Now.ToString("MMddHHmmss")
+        Dim db = If(crm, "bellcrm", "bellhd") & DateTime.Now.ToString("MMddHHmmssfff")
         For i As Integer = 1 To 2   ' the first click creates the database, the second logs in
             Dim login = LoginTests.OpenLogin(db, LoginTests.FirstUser, LoginTests.FirstPassword)
             login.cboxHelpDeskVer.Checked = helpdesk

@@ -4,8 +4,8 @@ Imports System.Reflection
 ' it: the program's error box, Mono's RichTextBox, Str() hidden by a variable, the editors'
 ' stand-ins and ORDER BY 'alias'. Items of the groups the trial hides are opened behind the licence
 ' gate by their navigation link.
-<Collection("Helpdesk")>
 Public Class SharedFaults
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)

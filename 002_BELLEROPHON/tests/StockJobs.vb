@@ -3,8 +3,8 @@ Imports DevExpress.XtraNavBar
 
 ' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
 ' trial's licence gate by clicking its link as a user does, on data the tests enter.
-<Collection("Helpdesk")>
 Public Class StockJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private Const Stock As String = "Stock & M.R.P"
     Private ReadOnly s As HelpdeskSession
 

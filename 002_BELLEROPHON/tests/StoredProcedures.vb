@@ -3,8 +3,8 @@ Imports System.Reflection
 ' The stored procedures of the program's database scripts, run as the program runs them: EXEC name with
 ' ? parameters on an OleDb adapter (Stock Take) and on an ADODB command (Goods In), EXEC name with its
 ' arguments written in (costing a stock item) and a command of the procedure's name alone (Machine Management).
-<Collection("Helpdesk")>
 Public Class StoredProcedures
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)

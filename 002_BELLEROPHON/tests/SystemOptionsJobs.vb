@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the application menu, the welcome page and System Options (mySysMenu), each opened as a
 ' user opens it (see ../shared/notes/jobs.md, "Login / main window" and "Security / Admin").
-<Collection("Helpdesk")>
 Public Class SystemOptionsJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)
@@ -452,8 +452,8 @@ End Class
 
 ' The CRM edition's System Options: its CRM group (Task Admin, Task Flow Chart, Events) and the
 ' lookups that edition ships.
-<Collection("CRM")>
 Public Class SystemOptionsCrmJobs
+    Implements IClassFixture(Of CrmSession)
     Private ReadOnly s As CrmSession
 
     Public Sub New(ByVal s As CrmSession)
