@@ -1,7 +1,7 @@
 ' Jobs of the CRM trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it: the
 ' C.R.M group's CRM Customers (with the buttons of its customer screen) and Campaigns.
-<Collection("CRM")>
 Public Class CrmJobs
+    Implements IClassFixture(Of CrmSession)
     Private ReadOnly s As CrmSession
     Private Shared seeded As frmBellerophon
 
@@ -139,6 +139,25 @@ Public Class CrmJobs
         Assert.Equal("Call back" & vbCrLf & "Task Co", c.SchedulerStorage1.Appointments.Items.Single().Subject)
     End Sub
 
+    ' Assign Task on a customer with no role asks for a role first; once it has one, Cancel on the
+    ' Assign Task page closes the page.
+    <Fact>
+    Public Sub AssignTaskWantsARoleAndCancelClosesItsPage()
+        Dim f = NewCustomer("Cancel Co", "Trade")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Assert.Equal({"You need to add some roles first."}, s.Boxes.Said.Skip(n))
+        Dim pages = Function() f.tcCustomers.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToList()
+        Assert.DoesNotContain("Assign Task", pages())
+        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9301, CInt(f.lblSYSID.Text), 1, 1, 1)
+        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
+        s.Boxes.Run(Sub() a.btCancel.PerformClick())
+        Assert.DoesNotContain("Assign Task", pages())
+        Assert.True(a.IsDisposed)
+    End Sub
+
     ' View Tasks lists the customer's open task; Yes (done) on it closes it and its alert.
     <Fact>
     Public Sub ViewTasksListsAndClosesTheCustomersTask()
@@ -158,6 +177,33 @@ Public Class CrmJobs
         Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", 9101).Fields("sStatus").Value)
         Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", 9101).Fields("Status").Value)
         Assert.Equal(0, v.GridView1.RowCount)
+    End Sub
+
+    ' My CRM Alerts lists the open tasks assigned to the user, with their customer; the details of
+    ' the one clicked show below the list.
+    <Fact>
+    Public Sub MyCrmAlertsListsTheUsersOpenTasks()
+        Dim f = NewCustomer("Alert Co", "Trade")
+        Dim staff = CInt(Sql("SELECT SYSID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("SYSID").Value)
+        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus, sNotes) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?, ?)",
+            9201, 1, staff, CInt(f.lblSYSID.Text), staff, "Open", "Ask about the order")
+        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
+            9202, 9201, staff, "Call back", "Open", 0)
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
+            p.Dispose()
+        Next
+        Dim n = s.Boxes.Said.Count
+        Dim page = s.Open("User Options", "My CRM Alerts")
+        Assert.Equal("My CRM Alerts", page.Text)
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim v = Session.Find(Of frmViewTasks)(page)
+        Dim row = Enumerable.Range(0, v.GridView1.RowCount).Single(Function(i) CStr(v.GridView1.GetRowCellValue(i, "Customer")) = "Alert Co")
+        Assert.Equal("Call back", CStr(v.GridView1.GetRowCellValue(row, "Task Name")))
+        Assert.Equal("Open", CStr(v.GridView1.GetRowCellValue(row, "Status")))
+        v.GridView1.FocusedRowHandle = row
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
+        Assert.Equal("Call back", v.txtTaskName.Text)
+        Assert.Equal("Ask about the order", v.txtTaskNotes.Text)
     End Sub
 
     ' Campaigns is a beta screen: the program opens it only for three server names of its own.

@@ -4,8 +4,8 @@ Imports Xunit.Abstractions
 
 ' Jobs of the Finance group, the Purchasing menu and the Dispatch group (see ../shared/notes/jobs.md),
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
-<Collection("Helpdesk")>
 Public Class FinanceJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
     Private ReadOnly out As ITestOutputHelper
 
@@ -39,24 +39,28 @@ Public Class FinanceJobs
     Private Sub EnterStock()
         If seeded Then Return
         seeded = True
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 910001, "1", "Cabinets")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910002, 910002, "BASE600", "Base unit 600", "Base 600", 910001)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910003, 910003, "WALL500", "Wall unit 500", "Wall 500", 910001)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 910004, "Shaker", "SHK")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 910005, "Ivory", "IV", "Ivory")
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 910006, "L", "Left")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 910007, "Showroom", "SHOW1", 1)
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 930001, "1", "Cabinets")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930002, 930002, "BASE600", "Base unit 600", "Base 600", 930001)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930003, 930003, "WALL500", "Wall unit 500", "Wall 500", 930001)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
+        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 930007, "Showroom", "SHOW1", 1)
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?)", 930010, "TRADE", "Trade")
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
         ' the standard and zero rates in Currency/VAT Maint.)
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910008, "R", 5, "Reduced Rate", 3, "False")
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 910009, "E", 0, "Exempt", 4, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930009, "E", 0, "Exempt", 4, "False")
     End Sub
 
     Private Sub EnterCustomer(ByVal id As Integer, ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, name, "ACC" & id, "True", s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, ADDRESS1, POSTCODE, INVOICE, DELIVERY, HEADOFFICE) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y")
+        EnterStock()
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, id, name, "ACC" & id, "True", 930010, s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
+        Dim cols = {"ADDRESS1", "POSTCODE", "INVOICE", "DELIVERY", "HEADOFFICE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
+                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(id + 1), id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y"}.Concat(cols.Skip(5).Select(Function(c) CObj(""))).ToArray())
     End Sub
 
     ' A live sales order of two lines, as the order screens leave it once despatched: its header,
@@ -65,13 +69,13 @@ Public Class FinanceJobs
         EnterStock()
         Dim today = Now.ToString("MM/dd/yyyy")
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, SALESOUTLET, INVOICED, LASTUPDATE, LASTUSER, LASTTIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 910007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 930007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 910004, 910005, s.Main.UserId, today)
+            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 930004, 930005, s.Main.UserId, today)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, 910002, 2, 910004, 910005, 910006, 150, 120)
+            id + 1, id, 930002, 2, 930004, 930005, 930006, 150, 120)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id, 910003, 1, 910004, 910005, 910006, 90, 80)
+            id + 2, id, 930003, 1, 930004, 930005, 930006, 90, 80)
         Return id
     End Function
 
@@ -84,19 +88,19 @@ Public Class FinanceJobs
     ' on the ticked order marks it invoiced (with nothing ticked the program says so).
     <Fact>
     Public Sub InvoicesShowsAndSetsAnOrderInvoiced()
-        EnterCustomer(911000, "Acme Kitchens")
-        Dim ord = EnterOrder(911010, 911000, CInt(s3GBCode.cnstDESPATCHED))
-        EnterReport(911020, "INVOICE")
+        EnterCustomer(931000, "Acme Kitchens")
+        Dim ord = EnterOrder(931010, 931000, CInt(s3GBCode.cnstDESPATCHED))
+        EnterReport(931020, "INVOICE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmInvoices)(Open("Finance", "Invoices"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim node = f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
-        Assert.Equal("SO911010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
+        Assert.Equal("SO931010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
         f.tvOrds.SelectedNode = node
         s.Boxes.Run(Sub() f.btnShowInv.PerformClick())
-        Assert.Equal("Single Inv SO911010 ", f.tcInvoice.SelectedTab.Text)
+        Assert.Equal("Single Inv SO931010 ", f.tcInvoice.SelectedTab.Text)
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.tcInvoice.SelectedTab)
-        Assert.StartsWith("{s3ORDERS.SYSID} = 911010 ", viewer.SelectionFormula)
+        Assert.StartsWith("{s3ORDERS.SYSID} = 931010 ", viewer.SelectionFormula)
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.SetAsInvoicedToolStripMenuItem.PerformClick())
         Assert.Equal({"Are you sure you want to set all the Ticked Orders as Invoiced?", "No Orders were set as Invoiced as No Orders were Ticked."}, s.Boxes.Said.Skip(n))
@@ -112,8 +116,8 @@ Public Class FinanceJobs
     ' is saved and listed; a second on the same line, and one of no value, are refused.
     <Fact>
     Public Sub CreditNotesCreditsALine()
-        EnterCustomer(912000, "Bell Interiors")
-        Dim ord = EnterOrder(912010, 912000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
+        EnterCustomer(932000, "Bell Interiors")
+        Dim ord = EnterOrder(932010, 932000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCredit)(Open("Finance", "Credit Notes"))
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
@@ -172,8 +176,8 @@ Public Class FinanceJobs
     ' shows the order with its two lines for amending.
     <Fact>
     Public Sub SalesOrdersShowsAnOrderWithItsLines()
-        EnterCustomer(913000, "Cole Homes")
-        Dim ord = EnterOrder(913010, 913000, CInt(s3GBCode.cnstONORDER))
+        EnterCustomer(933000, "Cole Homes")
+        Dim ord = EnterOrder(933010, 933000, CInt(s3GBCode.cnstONORDER))
         Dim m = Session.Find(Of frmSalesOrds)(Open("Finance", "Sales Orders"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
@@ -186,7 +190,7 @@ Public Class FinanceJobs
         f.dgOrders.ClearSelection()
         row.Selected = True
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgOrders, {EventArgs.Empty}))
-        Assert.Equal("SO913010", f.lblORDERNO.Text)
+        Assert.Equal("SO933010", f.lblORDERNO.Text)
         Dim lines = f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToList()
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and View/Amend this Order?"}, s.Boxes.Said.Skip(n))
         Assert.Equal(2, lines.Count)
@@ -194,4 +198,216 @@ Public Class FinanceJobs
         Assert.Contains("|1|WALL500|", lines(1))
     End Sub
 
+    ' What Purchasing needs of its user: purchasing power on the user's staff record (its staff id a
+    ' number, as the purchasing power's is), an accounting period, a cost centre and an account code
+    ' the user may use; then a supplier who supplies a bought-in stock item, as their screens write them.
+    Private Shared purchasing As Boolean
+    Private Sub EnterPurchasing()
+        EnterStock()
+        If purchasing Then Return
+        purchasing = True
+        Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 934002, 934001, 5000, 50000, "False")
+        Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+        Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 934004, 1, s.Main.UserId)
+        Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 934005, "4000", "Materials", "True", "False")
+        Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 934006, 934005, s.Main.UserId)
+        ' (the supplier screen saves each of its text boxes, blank ones as '')
+        Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sPOSTCODE", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5",
+                    "sACCOUNTNUMBER", "sPHONE", "sCOUNTRY", "sFAX", "sMOBILE", "sEMAIL", "sWEBSITE", "sCONTACTTITLE", "sCONTACTJOB", "sCONTACT2TITLE",
+                    "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2JOB", "sCREDITLIMIT", "sMINORDVALUE"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, " & String.Join(", ", cols) & ") VALUES (?, ?, ?, ?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(934007), s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"), "TIMB", "Timber Co", "Tom", "Hall", "2 Yard Rd", "CD3 4EF"}.Concat(cols.Skip(6).Select(Function(c) CObj(""))).ToArray())
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            934010, 934007, 934009, "TC-H1", "Hinge soft close", 2.5, 2, 1)
+    End Sub
+
+    ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
+    ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
+    ' refused.
+    <Fact>
+    Public Sub PurchasingSavesAndAuthorisesAPurchaseOrder()
+        EnterPurchasing()
+        EnterCustomer(934100, "Dale Builders")
+        Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
+        AsBuyer(Sub()
+                    NewPurchaseOrder()
+                    AuthorisePurchaseOrder()
+                End Sub)
+    End Sub
+
+    ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
+    ' password (wrong ones are refused); the ticked line is authorised.
+    Private Sub AuthorisePurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
+        Dim f = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
+        Dim po = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1")
+        Assert.Equal("NOT AUTHORISED", po.SubItems(1).Text)
+        ' (the user clicks into the list: it has the focus while an order is picked, and loses it to
+        ' the lines below)
+        Dim focus = Sub(c As Control, name As String) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        focus(f.lviewPOList, "OnGotFocus")
+        s.Boxes.Run(Sub() po.Selected = True)
+        focus(f.lviewPOList, "OnLostFocus")
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Assert.Equal(1, f.lviewItems.Items.Count)
+        Dim n = s.Boxes.Said.Count
+        f.txtPass1.Text = "x"
+        f.txtPass2.Text = "x"
+        s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
+        Assert.Equal("The letters entered are not valid. Edit mode Aborted.", s.Boxes.Said.Last())
+        f.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(f.lblLetter1.Text), 1)
+        f.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(f.lblLetter2.Text), 1)
+        s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
+        Assert.Equal("Edit Mode", f.lblStatus.Text)
+        s.Boxes.Run(Sub() f.lviewItems.Items(0).Checked = True)
+        Assert.Equal({"The letters entered are not valid. Edit mode Aborted."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
+        Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
+    Private Sub AsBuyer(ByVal stepToRun As Action)
+        Dim staffId = CStr(Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
+        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "934001", s.Main.UserId)
+        Try
+            stepToRun()
+        Finally
+            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+        End Try
+    End Sub
+
+    Private Sub NewPurchaseOrder()
+        Dim n = s.Boxes.Said.Count
+        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
+        Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
+        Assert.Equal("5,000.00", f.lblCreditLimit.Text)
+        f.cboxSuppName.SelectedItem = "Timber Co"
+        f.cboxCustName.SelectedItem = "Dale Builders"
+        f.txtCode.Text = "HINGE1"
+        f.txtQty.Text = ""
+        f.txtCostCentre.Text = "GEN"
+        f.txtAccCode.Text = "4000"
+        f.cboxEmpName.SelectedIndex = 0
+        s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Assert.Equal("Item must have a Qty.", s.Boxes.Said.Last())
+        f.txtQty.Text = "10"
+        s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Assert.Equal({"TC-H1", "10", "Hinge soft close"}, {f.lviewItems.Items(0).SubItems(1).Text, f.lviewItems.Items(0).SubItems(2).Text, f.lviewItems.Items(0).SubItems(3).Text})
+        f.chkReqDelDate.Checked = True
+        f.dtpReqDelDate.Value = Today.AddDays(7)
+        s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
+        ' (Mono enters the form's first box, the supplier's, when the form is made visible before it
+        ' has its main window: that box's Enter then finds no connection and says so, once.)
+        Assert.Equal({"Error Populating Supplier Names.", "Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
+        Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+    ' Assign Orders to Routes > Not Assigned lists the live order awaiting delivery and the route
+    ' scheduled next week with its van; Update assigns the order to it (confirmed): it leaves the
+    ' list, is delivered on the route's date and shows under Assigned.
+    <Fact>
+    Public Sub AssignOrdersPutsAnOrderOnAScheduledRoute()
+        EnterCustomer(935000, "Eden Homes")
+        Dim ord = EnterOrder(935010, 935000, CInt(s3GBCode.cnstAWAITDEL))
+        Sql("UPDATE s3ORDERS SET DELADDID = ? WHERE SYSID = ?", 935001, ord)
+        Dim day = Today.AddDays(7)
+        ' as Manage Routes, Route Schedules and Assign Vans write them: a route, its one-off schedule on
+        ' a day, a van of 20 units on that day's route
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 935020, "East", "Hull", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 935021, 935020)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            935022, 935021, "True", "False", "False", "False", day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
+        Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
+        Dim m = Session.Find(Of frmDispAssignOrders)(Open("Dispatch", "Assign Orders to Routes"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() m.bbiNotAssigned.PerformClick())
+        Dim f = Session.Find(Of frmViewUnAssignedOrds)(m.xtcAssignOrders.SelectedTabPage)
+        Dim item = f.lviewOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO935010")
+        Assert.Equal({"Showroom", "Eden Homes", "3"}, {item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text})
+        Dim route = f.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "935023")
+        Assert.Equal({"East", "One Off", "Van 1", "20"}, {route.SubItems(1).Text, route.SubItems(3).Text, route.SubItems(4).Text, route.SubItems(8).Text})
+        item.Selected = True
+        route.Selected = True
+        s.Boxes.Run(Sub() f.btnUpdateOrd.PerformClick())
+        ' (no post code list is loaded, so the order's place is not known and the program asks first)
+        Assert.Equal({"This Order doesn't appear to fit on the Scheduled Route as none of it's Waypoints are close enough." & vbNewLine & "Are you sure you want to Assign it?",
+                      "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List."}, s.Boxes.Said.Skip(n))
+        Assert.DoesNotContain("SO935010", f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal(day, CDate(Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
+        Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
+    End Sub
+
+    ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
+    ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
+    ' (no printer here: the note is written to a file).
+    <Fact>
+    Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnTodaysRoute()
+        EnterCustomer(936000, "Fern Lofts")
+        Dim ord = EnterOrder(936010, 936000, CInt(s3GBCode.cnstAWAITDEL))
+        ' as the order screen types the order, and Route Schedules and Assign Orders put it on a route
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            936022, 936021, "True", "False", "False", "False", Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        EnterReport(936025, "PRE-DELNOTE")
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmDispNotes)(Open("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
+        Dim order = route.Nodes.Cast(Of TreeNode)().Single()
+        Assert.Equal("SO936010", order.Text)
+        s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
+        Assert.Equal("There are no Orders Ticked.", s.Boxes.Said.Last())
+        order.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT936025.pdf")
+        IO.File.Delete(pdf)
+        s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
+        Assert.Equal({"Print Delivery Notes for the Ticked Orders to Default Printer?", "There are no Orders Ticked.",
+                      "Print Delivery Notes for the Ticked Orders to Default Printer?", "The Delivery Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
+        Assert.Contains("{s3ORDERS.SYSID} = 936010 ", IO.File.ReadAllText(pdf))
+    End Sub
+    ' Factory Order Line Collation: its maintenance page lists the product types for box types;
+    ' the order found by its number shows its two lines ready to box.
+    <Fact>
+    Public Sub FactoryOrderLineCollationShowsAnOrdersLines()
+        EnterCustomer(937000, "Glen Barns")
+        Dim ord = EnterOrder(937010, 937000, CInt(s3GBCode.cnstPACKED))
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmBoxColl)(Open("Dispatch", "Factory Order Line Collation"))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
+        Assert.Contains("Cabinets", Enumerable.Range(0, f.GridViewProdTypes.RowCount).Select(Function(i) CStr(f.GridViewProdTypes.GetRowCellValue(i, "Type Desc"))))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxItems)
+        f.txtFindOrder.Text = ord.ToString()
+        s.Boxes.Run(Sub() f.txtFindOrder.Controls.OfType(Of Button)().First().PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Items for the Order SO937010", f.GroupControl2.Text)
+        Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
+    End Sub
+    ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
+    ' message. (PO Collation and Suppliers are left out: see the report.)
+    <Fact>
+    Public Sub PurchasingScreensOpen()
+        EnterPurchasing()
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+                    Dim n = s.Boxes.Said.Count
+                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres}.Select(
+                        Function(b)
+                            s.Boxes.Run(Sub() b.PerformClick())
+                            Return menu.xtcPurchasing.SelectedTabPage.Text
+                        End Function).ToList()
+                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres"}, opened)
+                    Assert.Empty(s.Boxes.Said.Skip(n))
+                End Sub)
+        Assert.IsType(Of frmPOInv)(Open("Finance", "PO Invoicing").Controls(0))
+    End Sub
 End Class

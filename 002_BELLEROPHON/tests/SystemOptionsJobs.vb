@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the application menu, the welcome page and System Options (mySysMenu), each opened as a
 ' user opens it (see ../shared/notes/jobs.md, "Login / main window" and "Security / Admin").
-<Collection("Helpdesk")>
 Public Class SystemOptionsJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)
@@ -45,11 +45,11 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "RT"
-        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
         f.txtCustName.Text = "End User"
         f.txtCustCode.Text = "EU"
         f.cboxCustDivision.SelectedItem = "Retail"
-        s.Boxes.Run(Sub() f.btnAddNewCust.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCust))
     End Sub
 
     <Fact>
@@ -63,7 +63,7 @@ Public Class SystemOptionsJobs
         Dim n = s.Boxes.Said.Count
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "R2"
-        s.Boxes.Run(Sub() f.btnAddNewDiv.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
         Assert.Equal({"The Division Name you are trying to Add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3STAFFDIVISIONS WHERE DIVISION = ?", "Retail"))
     End Sub
@@ -77,28 +77,33 @@ Public Class SystemOptionsJobs
         For Each p In m.xtcSystem.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Staff and Users").ToList()
             p.Dispose()
         Next
-        Dim n = s.Boxes.Said.Count
+        ' (The list opens on its first row; when that is the first user, who has no customer type, the
+        ' program's own cast of it fails: "Error Populating Users List.")
         Dim f = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
-        s.Boxes.Run(Sub() f.btnClear.PerformClick())
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnClear))
         f.txtForename.Text = "Jane"
         f.txtSurname.Text = "Doe"
         f.cboxDivision.SelectedItem = "Retail"
         f.cboxDept.SelectedItem = "Administration"
-        s.Boxes.Run(Sub() f.btnSaveNewStaff.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNewStaff))
         Assert.Equal("Jane", CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Forename")))
         s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
         Assert.Equal("jdoe", f.txtUserName.Text)
         f.txtPassword.Text = "secret"
         f.cboxAccess.SelectedItem = "1"
         f.cboxCustType.SelectedItem = "End User"
-        s.Boxes.Run(Sub() f.btnSaveUser.PerformClick())
-        ' (The list opens on the first user, who has no customer type: the program's own cast of it
-        ' fails. The server login the program then adds is SQL Server's CREATE LOGIN, which the
-        ' stand-in does not give: its users all come in through Integrated Security.)
-        Assert.Equal({"Error Populating Users List.", "Are you sure you want to save the new staff member?", "Save the New User Details?",
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
+        ' (The server login the program then adds is SQL Server's CREATE LOGIN, which the stand-in
+        ' does not give: its users all come in through Integrated Security.)
+        Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
                       "Error Adding Login Details to Server. Check Login Details don't already exist in Database.",
                       "The New User details have been Saved."}, s.Boxes.Said.Skip(n))
         Assert.Equal("1", CStr(Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
+        ' The trial's licence is for one user: with two enabled now, a further user is refused.
+        n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
+        Assert.Equal({"You have reached the Maximum amount of Users you can setup under your current License agreement."}, s.Boxes.Said.Skip(n))
 
         Dim admin = s.Main.UserId
         SwitchUser("jdoe", "secret")
@@ -111,6 +116,16 @@ Public Class SystemOptionsJobs
         Assert.Equal(admin, s.Main.UserId)
     End Sub
 
+    ' Switch User refuses a wrong password and keeps the user who is logged in.
+    <Fact>
+    Public Sub SwitchUserRefusesAWrongPassword()
+        Dim n = s.Boxes.Said.Count
+        SwitchUser("ADMIN", "wrong")
+        Assert.Equal({"Error in Login" & vbNewLine & "Please contact support, quote error L002"}, s.Boxes.Said.Skip(n))
+        Assert.Equal("System Administrator", s.Main.lbluser.Text)
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USER WHERE SYSID = ?", s.Main.UserId))
+    End Sub
+
     ' The application menu's Switch User: the dialog takes the user's name and password.
     Private Sub SwitchUser(ByVal user As String, ByVal password As String)
         Dim t As New Timer With {.Interval = 100}
@@ -120,7 +135,7 @@ Public Class SystemOptionsJobs
                                t.Stop()
                                d.tUser.Text = user
                                d.tPass.Text = password
-                               d.btnSwitch.PerformClick()
+                               SystemOptionsJobs.Click(d.btnSwitch)
                                If d.Visible Then d.Close()
                            End Sub
         t.Start()
@@ -138,17 +153,170 @@ Public Class SystemOptionsJobs
         For Each i In {1, 2}
             f.txtAlertCode.Text = "BK"
             f.txtAlertDesc.Text = "Backup finished"
-            s.Boxes.Run(Sub() Click(f.btnSaveNew))
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
         Next
         Dim alert = f.lviewSysAlerts.Items.Cast(Of ListViewItem)().Single()
         Assert.Equal("Backup finished", alert.SubItems(2).Text)
         alert.Selected = True
         f.lviewSystemUsers.Items.Cast(Of ListViewItem)().Single(Function(u) u.SubItems(1).Text = "System Administrator").Selected = True
-        s.Boxes.Run(Sub() Click(f.btnAssignUser))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAssignUser))
         Assert.Equal({"Save this System Alert?", "The System Alert has been Saved.", "This Code already Exists. Please Enter another one.",
                       "Assign this User to the Alert?", "The User was Assigned to the Alert."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERALERTS a JOIN s3SYSTEMALERTS t ON t.SYSID = a.sALERTTYPE WHERE a.sUSERID = ? AND t.sALERTCODE = ?", s.Main.UserId, "BK"))
         Assert.Equal("System Administrator", f.lviewUsers.Items.Cast(Of ListViewItem)().Single().SubItems(1).Text)
+    End Sub
+
+    ' Sales Outlets adds an outlet of a division and customer type; an outlet number in use is refused.
+    <Fact>
+    Public Sub SalesOutletsAddsAnOutlet()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        Dim n = s.Boxes.Said.Count
+        For Each name In {"High Street", "Market Square"}
+            f.txtOutletNo.Text = "7" : f.txtAccNo.Text = name.Substring(0, 4) : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
+            f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
+            f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
+        Next
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together.",
+                      "The Outlet No already exists. Please check and re-enter."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT o.NAME, o.CREDITLIMIT, a.ADDRESS1 FROM s3SALESOUTLETS o JOIN s3SALESOUTLETSADDRESSES a ON a.CUSTOMERID = o.SYSID WHERE o.CUSTOMERNO = ?", 7)
+        Assert.Equal({"High Street", "500", "1 High Street"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("High Street", CStr(f.GridViewOutlets.GetRowCellValue(0, "Outlet Name")))
+    End Sub
+
+    ' Company Information adds the company's details, then shows them again for update.
+    <Fact>
+    Public Sub CompanyInformationAddsAndUpdatesTheDetails()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmCompanyInfo)(m, m.bbiInvLookup)
+        Assert.Equal("Add Company", f.SimpleButton1.Text)
+        f.TextEdit1.Text = "Acme Ltd" : f.MemoEdit1.Text = "1 High St" : f.TextEdit2.Text = "AB1 2CD" : f.TextEdit3.Text = "GB123"
+        f.TextEdit4.Text = "0123" : f.TextEdit5.Text = "0124" : f.TextEdit6.Text = "info@acme.test" : f.TextEdit7.Text = "acme.test" : f.TextEdit8.Text = "4567"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
+        Assert.Equal("Update Info", f.SimpleButton1.Text)
+        Assert.Equal({"Acme Ltd", "1 High St", "AB1 2CD", "GB123", "0123", "0124", "info@acme.test", "acme.test", "4567"},
+                     {f.TextEdit1, f.MemoEdit1, f.TextEdit2, f.TextEdit3, f.TextEdit4, f.TextEdit5, f.TextEdit6, f.TextEdit7, f.TextEdit8}.Select(Function(t) t.Text))
+        f.TextEdit4.Text = "0999"
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("0999", CStr(Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
+    End Sub
+
+    ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
+    <Fact>
+    Public Sub PdaUserSetupMakesAUserAPdaUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsPDAUser))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.True(CBool(Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
+    End Sub
+
+    ' Bellerophon LIVE User Setup (which this edition hides) makes the user a LIVE user, with
+    ' settings of their own.
+    <Fact>
+    Public Sub LiveUserSetupMakesAUserALiveUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmWebOrdSetup)(m, m.bbiWebSetup)
+        f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsWebUser))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.True(CBool(Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.Equal("True", CStr(Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
+    End Sub
+
+    ' Purchase Management (which this edition hides) gives a staff member, found by name, a credit
+    ' limit and an annual allowance; the same staff member is not added twice.
+    <Fact>
+    Public Sub PurchaseManagementGivesAStaffMemberACreditLimit()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmPOManage)(m, m.bbiPurchManage)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.txtName.Text = "System Adm"
+            PickInLookup("Name", "System Administrator", Sub() f.GetType().GetMethod("txtName_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.txtName, New KeyEventArgs(Keys.Enter)}))
+            f.txtCreditLimit.Text = "1000" : f.txtAnnualAllow.Text = "5000"
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
+        Next
+        Assert.Equal({"Are you sure you want to Add these New Details?",
+                      "The staff member you are trying to add has already been added to the list. Please check."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("System Administrator", CStr(f.gvStaff.GetRowCellValue(0, "Name")))
+        Assert.Equal(1000.0, CDbl(f.gvStaff.GetRowCellValue(0, "CreditLimit")))
+        Assert.Equal(1, f.gvStaff.RowCount)
+    End Sub
+
+    ' Runs a step that opens the program's lookup grid, and picks the row whose column has the value.
+    Private Sub PickInLookup(ByVal column As String, ByVal value As String, ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmGridPicker)().FirstOrDefault(Function(x) x.Visible)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, column)) = value)
+                               SystemOptionsJobs.Click(d.btnOK)
+                           End Sub
+        t.Start()
+        s.Boxes.Run(stepToRun)
+        t.Stop()
+    End Sub
+
+    ' Report Store (which this edition hides) creates a report group; a group of that name again is
+    ' refused.
+    <Fact>
+    Public Sub ReportStoreCreatesAReportGroup()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmReportStore1)(m, m.bbiRepStore)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.btnCreateGroup.Text = "Sales reports"
+            s.Boxes.Run(Sub() f.GetType().GetMethod("btnCreateGroup_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.btnCreateGroup, Nothing}))
+        Next
+        Assert.Equal({"The report group you are trying to add already exists. Please amend and try again."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agREPORTSTOREGROUPS WHERE vGROUPNAME = ?", "Sales reports"))
+        Assert.Equal(1, f.gvReportGroups.RowCount)
+    End Sub
+
+    ' Users (which this edition hides) starts a user for a staff member without one, suggesting a
+    ' user name from their name. (Its Access Level list has no levels to pick: the screen fills none.)
+    <Fact>
+    Public Sub UsersSuggestsAUserNameForAStaffMember()
+        Dim m = SysMenu()
+        ' (a staff member as Staff/Users' Save New writes one: no user yet)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, ROLE, DIVISION, DEPARTMENT, USERID, EMAIL, CANSELL, RETAILOUTLET, ENABLED, CUSTSERV, SALESMANAGER) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930001, "930002", "Sam", "Brown", "", "Retail", 1, 0, "", "False", 0, "True", "False", "False")
+        Dim f = Screen(Of frmUserNew)(m, m.bbiUsers)
+        f.lviewStaff.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "Brown").Selected = True
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnNew))
+        Assert.Equal("New User Details for Sam Brown", f.lblUser.Text)
+        Assert.Equal("sbrown", f.txtUsername.Text)
+        Assert.Equal(0, f.cboxAccess.Items.Count)
+    End Sub
+
+    ' User/Group Security's Group Admin adds a security group (not twice) and puts a user in it.
+    <Fact>
+    Public Sub UserGroupSecurityAddsAGroupWithAUser()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmUserSecurity)(m, m.bbiUserGroupSec)
+        s.Boxes.Run(Sub() f.bbiGroupAdmin.PerformClick())
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.txtNewGroup.Text = "Sales"
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewGroup))
+        Next
+        Assert.Equal({"The Group you are trying to Add already Exists. Please try again."}, s.Boxes.Said.Skip(n))
+        f.GridViewGroups.FocusedRowHandle = 0
+        Assert.Equal("Sales", CStr(f.GridViewGroups.GetRowCellValue(0, "Group Name")))
+        f.cbAddUserToGroup.SelectedItem = "ADMIN"
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddUserToGroup))
+        Assert.Equal("System Administrator", CStr(f.GridViewUsersInGroup.GetRowCellValue(0, "Name")))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
 
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
@@ -178,7 +346,7 @@ Public Class SystemOptionsJobs
         f.txtCompNameKey.Text = "ACME-1234"
         f.txtSysVerKey.Text = "ABCD-EFGH-IJKL"
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btnActivate.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnActivate))
         Assert.Equal({"Are you sure you want to activate the product at this time?",
                       "The key provided doesn't appear to be legal. Please contact support."}, s.Boxes.Said.Skip(n))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM s3GBDBVARS WHERE iROW = 301"))
@@ -214,20 +382,21 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmCurrency)(m, m.bbiCurr)
         Dim n = s.Boxes.Said.Count
         f.txtCurrName.Text = "Euro" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.15"
-        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1.15, CDbl(Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
         Assert.Equal(2, f.GridViewCurr.RowCount)
         f.txtCurrName.Text = "Euro Again" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.2"
-        s.Boxes.Run(Sub() Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Equal({"A Currency with the Abbreviation you are trying to add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         f.txtVATCode.Text = "L" : f.txtVATValue.Text = "5" : f.txtVATDesc.Text = "Low Rate"
-        s.Boxes.Run(Sub() Click(f.btnAddNewVAT))
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewVAT))
         Assert.Equal(5.0, CDbl(Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
         Assert.Equal(3, f.GridViewVAT.RowCount)
     End Sub
 
-    ' Clicks a control as a user does, or one that the edition hides as its Click would.
+    ' Clicks a control as its Click does (also one the edition hides; Windows Forms' PerformClick
+    ' skips a control that is hidden, or when another control's validation holds the focus).
     Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
@@ -283,8 +452,8 @@ End Class
 
 ' The CRM edition's System Options: its CRM group (Task Admin, Task Flow Chart, Events) and the
 ' lookups that edition ships.
-<Collection("CRM")>
 Public Class SystemOptionsCrmJobs
+    Implements IClassFixture(Of CrmSession)
     Private ReadOnly s As CrmSession
 
     Public Sub New(ByVal s As CrmSession)
@@ -331,11 +500,11 @@ Public Class SystemOptionsCrmJobs
         f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
         Dim n = s.Boxes.Said.Count
         For Each code In {"IE", "UK"}
-            s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
+            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code)
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cHOMECODE", False)
         Next
-        s.Boxes.Run(Sub() f.btnSaveNew.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
         Assert.Equal({"Save the New Table Information?", "Some information was not saved as it already exists within the Table. Please check."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
         Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
@@ -364,9 +533,9 @@ Public Class SystemOptionsCrmJobs
         f.txtTaskDesc.Text = "Post the brochure"
         f.ComboBoxEdit1.SelectedItem = "1 Day"
         f.txtStartDelay.Text = "0"
-        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
         f.txtTaskName.Text = "Send brochure"
-        s.Boxes.Run(Sub() f.SimpleButton3.PerformClick())
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
         Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
@@ -396,5 +565,31 @@ Public Class SystemOptionsCrmJobs
         s.Boxes.Run(Sub() m.bbiCRMEvents.PerformClick())
         Dim f = Session.Find(Of frmEvents)(m.xtcSystem.SelectedTabPage)
         Assert.Equal("New customer", CStr(f.GridView1.GetRowCellValue(0, "Event Name")))
+    End Sub
+End Class
+
+' Closing the main window with Yes (a session of its own, since it ends that session).
+Public Class MainWindowExitJob
+    ' Yes to the exit question logs the user out (a LOGOUT row after the LOGIN one) and closes the
+    ' program's windows.
+    <Fact>
+    Public Sub ExitLogsTheUserOut()
+        Dim s As New HelpdeskSession()
+        Dim db = s3GBCode.cnstDBNAME
+        s.Boxes.Run(Sub() s.Main.Close())
+        Assert.Equal("Are you sure you want to Exit the System? All Un-Saved work will be lost.", s.Boxes.Said.Last())
+        Assert.True(s.Main.IsDisposed)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.Visible)
+        Dim c As New ADODB.Connection()
+        c.Open("Provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=" & db & ";Integrated Security=SSPI")
+        Dim rs As New ADODB.Recordset()
+        rs.Open("SELECT STATUS FROM s3USERMOVEMENTS WHERE USERID = 1 ORDER BY SYSID", c)
+        Dim statuses As New List(Of String)
+        Do While Not rs.EOF
+            statuses.Add(CStr(rs.Fields("STATUS").Value))
+            rs.MoveNext()
+        Loop
+        c.Close()
+        Assert.Equal({"LOGIN", "LOGOUT"}, statuses)
     End Sub
 End Class
