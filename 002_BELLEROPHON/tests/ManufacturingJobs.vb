@@ -320,6 +320,7 @@ Public Class ManufacturingJobs
     ' weeks to pull, that are past their amend period and not yet processed.
     <Fact>
     Public Sub ProcessListsListsTheOrdersToProcess()
+        ' (Under Mono its skinning at load says a GDI+ error, making a bitmap of a split panel's size.)
         Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
         Assert.Equal("Cutting", f.GroupCombo.Text)
         s.Boxes.Run(Sub() f.btRefresh.PerformClick())
