@@ -8,8 +8,8 @@ Public Class ManufacturingJobs
 
     Private Shared seeded As frmBellerophon
 
-    ' What Machine Management writes for a machine group (the default one) and its two machines,
-    ' once a session.
+    ' Once a session: what Machine Management writes for a machine group (the default one) and its
+    ' two machines, and the orders and batches below.
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
@@ -23,16 +23,17 @@ Public Class ManufacturingJobs
             Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
-        ' The machines make units of panels and doors (Machine Management's product and part types). A customer, a colour and a
-        ' made-in unit (as Stock and Customers enter them), then three live orders of that unit as
-        ' Sales Orders writes them: a normal one past its amend period, a service one on order, and
-        ' a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
+        ' The machines make units of panels and doors (Machine Management's product and part types).
         For Each m In {900211, 900212}
             Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
             For Each t In {"2", "3"}
                 Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
             Next
         Next
+        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three live
+        ' orders of that unit as Sales Orders writes them: a normal one past its amend period, a
+        ' service one on order, and a normal one batched onto the Beam Saw (its saw list rows, as
+        ' batching writes them).
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
