@@ -151,6 +151,7 @@ ByVal sValue As String)
             'delete all rows in agreportswhere that have sysreports = report
             myExecString = "DELETE FROM agREPORTSWHERE WHERE SYSREPORTS=" & iReport.ToString
             myExec.CommandText = myExecString
+            myExec.Connection = myDad.myOleConnection
             myExec.ExecuteNonQuery()
 
             For i As Integer = 0 To myWhereSaveTable.Rows.Count - 1

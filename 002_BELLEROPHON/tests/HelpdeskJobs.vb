@@ -90,6 +90,35 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
     End Sub
 
+    ' Report Creation Tool: New, then Save As with a name, keeps the new report's layout in agREPORTS.
+    <Fact>
+    Public Sub ReportCreationToolSavesANewReport()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim tools = Session.Find(Of ToolStrip)(f.designPanel)
+        Dim button = Function(caption As String) tools.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = caption)
+        s.Boxes.Run(Sub() button("New").PerformClick())
+        ' the Save As dialog, answered as a user does: a name, then Save
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmReportDialog)().Where(Function(x) x.Visible).ToList()
+                                   t.Stop()
+                                   d.txtReport.Text = "Open jobs"
+                                   d.bttnAction.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() button("Save As").PerformClick())
+        t.Stop()
+        ' (the designer stand-in has no designer host, so the field list cannot be refreshed and
+        ' says "There was an error refreshing the field list.")
+        Assert.Equal("Report Saved Successfully", s.Boxes.Said.Last())
+        Assert.DoesNotContain("There was an error saving the query to the database", s.Boxes.Said.Skip(n))
+        Assert.Equal("Open jobs", f.lblReportName.Text)
+        Dim rs = Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
+    End Sub
+
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
     ' listed; with no mail server set up the program says the emails could not be sent.
     <Fact>
