@@ -242,6 +242,31 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
     End Sub
 
+    ' Help Desk's Management page counts each user's jobs for the period: here Carl's job still
+    ' open and past its date, and his job completed today on time.
+    <Fact>
+    Public Sub HelpDeskManagementCountsEachUsersJobs()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900302, "Carl", "Cole", cs.myDeptID, 0, "CC", 900301, "False")
+        Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
+        For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+                "VALUES (?, ?, 900301, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Carl''s job')",
+                j(0), j(1), j(3), day(0), j(0), cs.myDeptID, j(2), day(0))
+        Next
+        ' (as Help Desk's Save Changes sets the close date of a completed job)
+        Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim m = DirectCast(cs.tbMain.TabPages(3).Controls(0), frmCustServManagement)
+        Dim row = Enumerable.Range(0, m.GridView1.RowCount).Single(Function(i) CStr(m.GridView1.GetRowCellValue(i, "Name")) = "Carl Cole")
+        Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
+        Assert.Equal({1, 2, 1, 1, 0}, cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))))
+    End Sub
+
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
     <Fact>
     Public Sub HelpDeskPagesOpen()
