@@ -1,0 +1,381 @@
+Imports System.Reflection
+Imports DevExpress.XtraNavBar
+Imports Xunit.Abstractions
+
+' Jobs of the Analysis, Customer Services, HR & Training and I.T. groups (see ../shared/notes/jobs.md),
+' each opened by clicking its link behind the trial's gate, on data a user enters.
+' The steps the job tests share: opening a link, answering the boxes, entering what a user enters.
+Public MustInherit Class AnalysisHrItSteps
+    Protected ReadOnly s As Session
+    Private ReadOnly out As ITestOutputHelper
+
+    Protected Sub New(ByVal s As Session, ByVal out As ITestOutputHelper)
+        Me.s = s
+        Me.out = out
+    End Sub
+
+    Protected Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' Runs a step as s.Boxes.Run does, also answering the program's error box (frmMsgBoxBigNew)
+    ' and keeping what it said.
+    Protected Sub Run(ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmMsgBoxBigNew)().Where(Function(x) x.Visible).ToList()
+                                   ' Xvfb has no window manager to activate a shown dialog, and the box
+                                   ' gives its buttons their answers only when activated.
+                                   If f.Button1.Tag Is Nothing Then Invoke(f, "OnActivated", EventArgs.Empty)
+                                   s.Boxes.Said.Add(f.Prompt)
+                                   f.Button1.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            s.Boxes.Run(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
+    ' click makes it, and the link is clicked. The job's tab (the program keeps one of each) is
+    ' closed first.
+    Protected Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
+        s.Main.nbcMain.ActiveGroup = g
+        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
+    Protected Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = title).ToList()
+            p.Dispose()
+        Next
+        Dim page = Open(group, item)
+        Assert.Equal(title, page.Text)
+        Return page
+    End Function
+
+    Protected Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim t = target.GetType()
+        Dim m As MethodInfo = Nothing
+        While m Is Nothing
+            m = t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        End While
+        m.Invoke(target, {e})
+    End Sub
+
+    ' What the message boxes said while a step ran.
+    Protected Function Says(ByVal stepToRun As Action) As List(Of String)
+        Dim n = s.Boxes.Said.Count
+        Run(stepToRun)
+        Return s.Boxes.Said.Skip(n).ToList()
+    End Function
+
+    ' A member of staff as Staff/Users saves one, in a department.
+    Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+    End Sub
+
+    ' A Customer Services call as the Log saves it.
+    Protected Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
+        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
+            "VALUES (?, ?, ?, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, ?, ?, 1)",
+            id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
+    End Sub
+
+    ' Twelve monthly periods of this year and of last year, as the period set-up writes them into
+    ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it).
+    Protected Sub AddPeriods(ByVal table As String, ByVal firstId As Integer)
+        If CInt(Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
+        For Each y In {Today.Year - 1, Today.Year}
+            For m = 1 To 12
+                Dim start = New Date(y, m, 1)
+                Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
+                    firstId + (y - Today.Year + 1) * 12 + m, y.ToString(), m, start.ToString("MM/dd/yyyy H:mm"), start.AddMonths(1).AddMinutes(-1).ToString("MM/dd/yyyy H:mm"))
+            Next
+        Next
+    End Sub
+
+
+End Class
+
+Public Class AnalysisHrItJobs
+    Inherits AnalysisHrItSteps
+    Implements IClassFixture(Of HelpdeskSession)
+
+    Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
+        MyBase.New(s, out)
+    End Sub
+
+    ' Log Maintenance adds the communication and request types a call is logged with; a second
+    ' of the same name is refused, and so is a blank one.
+    <Fact>
+    Public Sub LogMaintenanceAddsTypes()
+        Dim f = Session.Find(Of frmCustServMaint)(OpenFresh("Customer Services", "Log Maintenance", "Customer Services Log Maintenance"))
+        For Each t In {"Telephone", "Letter"}
+            f.txtAddComType.Text = t
+            Assert.Equal({"Add the New Communication Type?", "The New Communication Type was Added."}, Says(Sub() f.btnAddComType.PerformClick()))
+        Next
+        Assert.Equal({"Letter", "Telephone"}, f.lboxCom.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+        f.txtAddComType.Text = "Letter"
+        Assert.Equal({"The Communication Type Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddComType.PerformClick()))
+        f.txtReqCode.Text = "FLT"
+        f.txtAddReqType.Text = "Fault"
+        Assert.Equal({"Add the New Request Type?", "The New Request Type Was Added."}, Says(Sub() f.btnAddReqType.PerformClick()))
+        f.txtReqCode.Text = "FLT"
+        f.txtAddReqType.Text = "Other fault"
+        Assert.Equal({"The Request Type Code/Description Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddReqType.PerformClick()))
+        Assert.Equal({"FLT", "Fault"}, {f.lviewReqType.Items(0).SubItems(1).Text, f.lviewReqType.Items(0).SubItems(2).Text})
+        Assert.Equal(1, f.lviewReqType.Items.Count)
+    End Sub
+
+    ' HelpDesk Maintenance adds the system types, affected systems and tasks a job is logged with;
+    ' a second of the same name is refused.
+    <Fact>
+    Public Sub HelpDeskMaintenanceAddsLists()
+        Dim f = Session.Find(Of frmITMaint)(OpenFresh("I.T.", "HelpDesk Maintenance", "I.T. HelpDesk Maintenance"))
+        For Each t In {"PC", "SERVER"}
+            f.txtAddSystemType.Text = t
+            Assert.Equal({"The New System Type Was Added."}, Says(Sub() f.btnAddSystemType.PerformClick()))
+        Next
+        f.txtAddSystemType.Text = "PC"
+        Assert.Equal({"The System Type Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddSystemType.PerformClick()))
+        f.txtAddAffectedSystem.Text = "ACCOUNTS"
+        Assert.Equal({"The New Affected System Was Added."}, Says(Sub() f.btnAddAffectedSystem.PerformClick()))
+        f.txtAddTask.Text = "REBOOT"
+        Assert.Equal({"The New Task Was Added."}, Says(Sub() f.btnAddTask.PerformClick()))
+        Dim items = Function(l As ListBox) l.Items.Cast(Of Object)().Select(Function(o) CStr(o).Trim()).ToList()
+        Dim types = items(f.lboxSystemType)
+        Assert.Equal(1, types.Where(Function(i) i = "PC").Count())
+        Assert.Contains("SERVER", types)
+        Assert.Contains("ACCOUNTS", items(f.lboxAffectedSystem))
+        Assert.Contains("REBOOT", items(f.lboxTasks))
+    End Sub
+
+    ' The Customer Services Log logs a call: Start New numbers the job, Save keeps what was
+    ' entered and the job is listed; a call with no customer is refused.
+    <Fact>
+    Public Sub LogLogsACall()
+        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 921003, 501, "Bloggs Kitchens", "")
+        AddStaff(921004, "Carol", "Service", 1, True)
+        Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
+        Assert.Equal({"Start a New Job?"}, Says(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
+        Dim jobNo = f.txtJobNo.Text
+        Assert.Equal({"You must choose a Customer for the Job."}, Says(Sub() f.btnSave.PerformClick()))
+        f.txtCustNo.Text = "501"
+        f.cboxComType.Text = "Telephone"
+        f.cboxReqType.Text = "Breakage"
+        f.cboxPriority.Text = "HIGH"
+        f.cboxGivenTo.Text = "Carol Service"
+        f.txtNotes.Text = "Door hinge broken"
+        Dim said = Says(Sub() f.btnSave.PerformClick())
+        Assert.Equal("The Job has been Saved.", said.First())
+        Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
+        Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
+    End Sub
+
+    ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
+    ' with its ticked task; a job with a blank box is refused.
+    <Fact>
+    Public Sub ITHelpDeskLogsAJob()
+        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 920001, "I.T.", "True")
+        AddStaff(920002, "Ian", "Tech", 920001, False)
+        Sql("INSERT INTO s3ITHELPDESKSYSTEMTYPE (SYSID, hSYSTEMTYPE) VALUES (?, ?)", 920003, "LAPTOP")
+        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
+        Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
+        Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
+        Run(Sub() f.btnNew.PerformClick())
+        Assert.Equal({"There is a blank box on the form. Please check and re-enter"}, Says(Sub() f.btnSave.PerformClick()))
+        Dim pick = Sub(c As ComboBox, text As String)
+                       Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
+                       Run(Sub() c.SelectedIndex = c.Items.IndexOf(text))
+                   End Sub
+        pick(f.cboxRequestFrom, "IAN TECH")
+        pick(f.cboxSystemType, "LAPTOP")
+        pick(f.cboxAffectedSystem, "PAYROLL")
+        pick(f.cboxJobType, "FAULT")
+        pick(f.cboxPriority, "HIGH")
+        pick(f.cboxGivenTo, "IAN TECH")
+        f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REINSTALL"), True)
+        f.txtNotes.Text = "Will not boot"
+        Dim said = Says(Sub() f.btnSave.PerformClick())
+        Dim rs = Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
+        Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
+        Assert.Equal("Job No " & CStr(rs.Fields(0).Value) & " was Saved.", said(1))
+        Assert.Equal({"LAPTOP", "PAYROLL", "FAULT", "HIGH", "OPEN", "Will not boot", "920002", "REINSTALL"}, Enumerable.Range(1, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' Log Management counts each Sales Office member's calls due this month: all, completed and
+    ' not completed.
+    <Fact>
+    Public Sub LogManagementCountsEachPersonsCalls()
+        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 930001, "SALES OFFICE", "True")
+        AddStaff(930002, "Sally", "Office", 930001, True)
+        Dim due = New Date(Today.Year, Today.Month, 1)
+        AddCall(930003, 930002, "OPEN", due)
+        AddCall(930004, 930002, "COMPLETED", due)
+        Dim f = Session.Find(Of frmCustServManage)(OpenFresh("Customer Services", "Log Management", "Customer Services Log Management"))
+        Assert.Empty(Says(Sub() f.btnThisMonth.PerformClick()))
+        Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "SALLY OFFICE")
+        Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
+    End Sub
+
+    ' HelpDesk Management counts each I.T. member's jobs due this month: all, completed and not
+    ' completed.
+    <Fact>
+    Public Sub HelpDeskManagementCountsEachPersonsJobs()
+        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", 940001, "I.T.", "True")
+        AddStaff(940002, "Tina", "Support", 940001, False)
+        Dim due = New Date(Today.Year, Today.Month, 1).ToString("MM/dd/yyyy")
+        For Each j In {({"940003", "OPEN"}), ({"940004", "COMPLETED"})}
+            Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
+                "VALUES (?, '09:00', ?, 1, 1, ?, 1, 1, 940002, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = ?), 1, 1, ?, '09:00')", j(0), due, due, j(1), due)
+        Next
+        Dim f = Session.Find(Of frmITmanage)(OpenFresh("I.T.", "HelpDesk Management", "I.T. HelpDesk Management"))
+        Assert.Empty(Says(Sub() f.btnThisMonth.PerformClick()))
+        Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "TINA SUPPORT")
+        Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
+    End Sub
+
+    ' HelpDesk Scheduler shows the day's jobs not yet completed, today's first: who asked, the
+    ' system and the priority.
+    <Fact>
+    Public Sub HelpDeskSchedulerShowsTodaysJobs()
+        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 922001, "STOCK")
+        Dim due = Today.ToString("MM/dd/yyyy")
+        ' as HelpDesk saves a job: the priority's id in hPRIORITY and hDAYSTOCOMP
+        Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
+            "VALUES (?, '09:00', ?, 1, 922001, 1, ?, 2, 2, 1, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = 'OPEN'), 1, 1, ?, '09:00')", 922002, due, due, due)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
+        Dim f = Session.Find(Of frmITSched)(page)
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
+        Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
+    End Sub
+
+    ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
+    <Fact>
+    Public Sub AnalysisRelationshipsListsTheDivisions()
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960001, "R", "RETAIL")
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960002, "C", "COMMERCIAL")
+        Dim f = Session.Find(Of frmRelate)(OpenFresh("Analysis", "Analysis Relationships", "Analysis Relationships"))
+        Dim divisions = f.dgvDiv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("DIVISION").Value)).ToList()
+        Assert.Contains("RETAIL", divisions)
+        Assert.Contains("COMMERCIAL", divisions)
+    End Sub
+
+    ' Geographical Analysis opens its screen, which holds nothing more (frmMapAnal has no controls).
+    <Fact>
+    Public Sub GeographicalAnalysisOpens()
+        ' (the program keeps this tab for the session: once closed it does not open again)
+        Dim page = Open("Analysis", "Geographical Analysis")
+        Assert.Equal("Geographical Analysis", page.Text)
+        Dim f = Session.Find(Of frmMapAnal)(page)
+        Assert.NotNull(f)
+        Assert.Same(s.Main, f.myDad)
+    End Sub
+
+    ' Performance Targets spreads a target over the periods and saves it for a member of staff; a
+    ' target with no name is refused.
+    <Fact>
+    Public Sub PerformanceTargetsSavesAnIndividualsTarget()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        ' a member of staff who is a user, in a division, as Staff/Users saves them
+        Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", 970100, "SID", "", "True", 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, DIVISION, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            970101, 970100, "SID", "Sid", "Seller", 1, "RETAIL", "True", "True", "False", "")
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        Assert.Equal(Today.Year.ToString(), f.cbFinYear.Text)
+        Assert.Equal({"You need to enter a target name"}, Says(Sub() f.SimpleButton1.PerformClick()))
+        f.txtTarName.Text = "Spring push"
+        f.TextEdit1.Text = "1000"
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Equal({" "}.Concat(Enumerable.Range(1, 12).Select(Function(i) "Period " & i)).Concat({"Total"}),
+                     f.gridViewPeriods.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.FieldName))
+        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
+        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
+        Assert.Equal({"100", "1000"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
+        Run(Sub() f.cbType.Text = "Individual")
+        Run(Sub() f.cbSub.Text = "Sid Seller")
+        Assert.Empty(Says(Sub() f.SimpleButton2.PerformClick()))
+        Dim rs = Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
+        Dim rows As New List(Of String)
+        Do While Not rs.EOF
+            rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(k) CStr(rs.Fields(k).Value))))
+            rs.MoveNext()
+        Loop
+        Dim y = Today.Year.ToString()
+        Assert.Equal({"1|60|600|970101|RETAIL|" & y, "2|40|400|970101|RETAIL|" & y, "3|0|0|970101|RETAIL|" & y}, rows)
+    End Sub
+
+    ' Intake Analysis, once the financial periods are set up as its message asks, opens on the
+    ' current period with last year's dates beside it and no message; Generate Totals sums the
+    ' divisions set up in Report Admin (none yet: nothing to sum, no error). Printing finds no
+    ' printer on this machine and says so.
+    <Fact>
+    Public Sub IntakeAnalysisOpensOnTheCurrentPeriod()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
+        Dim f = Session.Find(Of frmIntakeAnalysis)(page)
+        Dim m = Today.Month.ToString()
+        Assert.Equal({Today.Year.ToString(), m, m}, {f.cbFinYear.Text, f.cbPerFrom.Text, f.cbPerTo.Text})
+        Dim first = New Date(Today.Year, Today.Month, 1)
+        Dim dates = "Dates: " & first.ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy")
+        Assert.Equal(dates & vbCrLf & "LY Dates: " & first.AddYears(-1).ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).AddYears(-1).ToString("dd/MM/yyyy"), f.LabelControl4.Text.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Equal("0", f.txtGrandTotFin.Text)
+        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() Run(Sub() f.SimpleButton2.PerformClick()))
+        Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(If(ex.InnerException, ex))
+    End Sub
+
+End Class
+
+' HR & Training works the staff roles of the C.R.M. (frmCustRole), whose tables only the C.R.M.
+' edition's database has: its jobs are tried on that database.
+Public Class HrJobs
+    Inherits AnalysisHrItSteps
+    Implements IClassFixture(Of CrmSession)
+
+    Public Sub New(ByVal s As CrmSession, ByVal out As ITestOutputHelper)
+        MyBase.New(s, out)
+    End Sub
+
+    ' HR opens each screen of its ribbon (staff, maintenance, scheduling, correspondence,
+    ' overview) without a message; the staff screen lists the staff, and the schedule's pages load
+    ' as they are chosen.
+    <Fact>
+    Public Sub HROpensItsScreens()
+        AddStaff(950001, "Harriet", "Resources", 1, False)
+        Dim hr = Session.Find(Of frmHRMain)(OpenFresh("HR & Training", "HR", "HR"))
+        For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
+            Assert.Empty(Says(Sub() b.PerformClick()))
+        Next
+        Assert.Equal({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).Skip(hr.tbMain.TabPages.Count - 5))
+        Dim cal = Session.Find(Of frmHRCalendar)(hr)
+        Assert.Contains("Harriet Resources", Enumerable.Range(0, cal.gridViewStaff.RowCount).Select(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name"))))
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
+            Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
+            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+        Next
+    End Sub
+
+End Class
