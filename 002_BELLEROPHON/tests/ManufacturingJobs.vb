@@ -14,9 +14,6 @@ Public Class ManufacturingJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        ' The full edition loads the order status and progress codes at login (SetCnstValues); the
-        ' Helpdesk edition, whose menu has no Manufacturing, does not: load them as the full one does.
-        GetType(frmBellerophon).GetMethod("SetCnstValues", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.Main, Nothing)
         Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
             900201, "Cutting", "True", "Fewest jobs", 1000)
         For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
