@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it:
 ' the User Options, Reporting and Help Desk groups, the application menu and the main window's own.
-<Collection("Helpdesk")>
 Public Class HelpdeskJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)
@@ -88,6 +88,35 @@ Public Class HelpdeskJobs
         Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
         Dim fields = DirectCast(f.lookupFormulaField.Properties.DataSource, DataTable)
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
+    End Sub
+
+    ' Report Creation Tool: New, then Save As with a name, keeps the new report's layout in agREPORTS.
+    <Fact>
+    Public Sub ReportCreationToolSavesANewReport()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim tools = Session.Find(Of ToolStrip)(f.designPanel)
+        Dim button = Function(caption As String) tools.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = caption)
+        s.Boxes.Run(Sub() button("New").PerformClick())
+        ' the Save As dialog, answered as a user does: a name, then Save
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmReportDialog)().Where(Function(x) x.Visible).ToList()
+                                   t.Stop()
+                                   d.txtReport.Text = "Open jobs"
+                                   d.bttnAction.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() button("Save As").PerformClick())
+        t.Stop()
+        ' (the designer stand-in has no designer host, so the field list cannot be refreshed and
+        ' says "There was an error refreshing the field list.")
+        Assert.Equal("Report Saved Successfully", s.Boxes.Said.Last())
+        Assert.DoesNotContain("There was an error saving the query to the database", s.Boxes.Said.Skip(n))
+        Assert.Equal("Open jobs", f.lblReportName.Text)
+        Dim rs = Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
     End Sub
 
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
@@ -211,6 +240,31 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job 501: Server down"}, shown())
         s.Boxes.Run(Sub() cs.bttnClearFilters.PerformClick())
         Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+    End Sub
+
+    ' Help Desk's Management page counts each user's jobs for the period: here Carl's job still
+    ' open and past its date, and his job completed today on time.
+    <Fact>
+    Public Sub HelpDeskManagementCountsEachUsersJobs()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900302, "Carl", "Cole", cs.myDeptID, 0, "CC", 900301, "False")
+        Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
+        For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+                "VALUES (?, ?, 900301, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Carl''s job')",
+                j(0), j(1), j(3), day(0), j(0), cs.myDeptID, j(2), day(0))
+        Next
+        ' (as Help Desk's Save Changes sets the close date of a completed job)
+        Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim m = DirectCast(cs.tbMain.TabPages(3).Controls(0), frmCustServManagement)
+        Dim row = Enumerable.Range(0, m.GridView1.RowCount).Single(Function(i) CStr(m.GridView1.GetRowCellValue(i, "Name")) = "Carl Cole")
+        Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
+        Assert.Equal({1, 2, 1, 1, 0}, cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))))
     End Sub
 
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.

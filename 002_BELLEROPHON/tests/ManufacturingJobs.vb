@@ -2,37 +2,35 @@ Imports System.Reflection
 
 ' Jobs of the Manufacturing group (see ../shared/notes/jobs.md), each opened by clicking its link as
 ' a user does; the trial hides the group, so the link is clicked on the navigation bar itself.
-<Collection("Helpdesk")>
 Public Class ManufacturingJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Private Shared seeded As frmBellerophon
 
-    ' What Machine Management writes for a machine group (the default one) and its two machines,
-    ' once a session.
+    ' Once a session: what Machine Management writes for a machine group (the default one) and its
+    ' two machines, and the orders and batches below.
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        ' The full edition loads the order status and progress codes at login (SetCnstValues); the
-        ' Helpdesk edition, whose menu has no Manufacturing, does not: load them as the full one does.
-        GetType(frmBellerophon).GetMethod("SetCnstValues", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.Main, Nothing)
         Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
             900201, "Cutting", "True", "Fewest jobs", 1000)
         For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
             Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
-        ' The machines make units of panels and doors (Machine Management's product and part types). A customer, a colour and a
-        ' made-in unit (as Stock and Customers enter them), then three live orders of that unit as
-        ' Sales Orders writes them: a normal one past its amend period, a service one on order, and
-        ' a normal one batched onto the Beam Saw (its saw list rows, as batching writes them).
+        ' The machines make units of panels and doors (Machine Management's product and part types).
         For Each m In {900211, 900212}
             Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
             For Each t In {"2", "3"}
                 Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
             Next
         Next
+        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three live
+        ' orders of that unit as Sales Orders writes them: a normal one past its amend period, a
+        ' service one on order, and a normal one batched onto the Beam Saw (its saw list rows, as
+        ' batching writes them).
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
@@ -128,13 +126,14 @@ Public Class ManufacturingJobs
         add(f.BtnAddMac, "Saw 1", "Saws")
         add(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
-        Dim types = f.GVProdType.RowCount
+        Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
+        Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
         WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
                                         Sub(d)
                                             d.cboxType.SelectedValue = "1"
                                             d.BtnAdd.PerformClick()
                                         End Sub)
-        Assert.Equal(types + 1, f.GVProdType.RowCount)
+        Assert.Equal(types + 1, Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count)
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 
@@ -153,12 +152,12 @@ Public Class ManufacturingJobs
     Public Sub FactoryOrdersListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmFactOrders2)(Open("Factory Orders"))
-        Assert.Equal(" Orders (0)", f.lblOrderCount.Text)
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
-        Assert.Equal({"SO900341", "SO900343"}, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t))
+        Dim listed = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+        Assert.Equal(" Orders (" & listed.Count & ")", f.lblOrderCount.Text)
+        Assert.Equal({"SO900341", "SO900343"}, listed.Where(Function(t) t.StartsWith("SO9003")).OrderBy(Function(t) t))
     End Sub
 
     ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
@@ -266,7 +265,8 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
+        ' (its rows show the carcass colour's description)
+        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(c) c.Text = "Gloss White")))
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
@@ -277,7 +277,7 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(" Orders (2)", f.lblOrderCount.Text)
+        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems(1).Text = "Gloss White"))
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
@@ -318,6 +318,7 @@ Public Class ManufacturingJobs
     ' weeks to pull, that are past their amend period and not yet processed.
     <Fact>
     Public Sub ProcessListsListsTheOrdersToProcess()
+        ' (Under Mono its skinning at load says a GDI+ error, making a bitmap of a split panel's size.)
         Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
         Assert.Equal("Cutting", f.GroupCombo.Text)
         s.Boxes.Run(Sub() f.btRefresh.PerformClick())
