@@ -156,8 +156,7 @@ Public Class StockJobs
         Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
-    ' Colours saves a new colour after asking and wants every field filled. (Its list stops at a colour
-    ' with no colour value, which the screen never writes, so it is not read here.)
+    ' Colours saves a new colour after asking and wants every field filled.
     <Fact>
     Public Sub ColoursAddsAColour()
         Dim f = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
@@ -299,8 +298,7 @@ Public Class StockJobs
         Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
         Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
         Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
-        Dim page = OpenFresh(Stock, "Stock Take")
-        Dim f = Session.Find(Of frmStockTake)(page)
+        Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         Assert.Equal({"Please fill in required data"}, Saying(Sub() f.btList.PerformClick()))
         f.tbName.Text = "Yard count"
@@ -320,10 +318,6 @@ Public Class StockJobs
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, Saying(Sub() f.btUpdate.PerformClick()))
         Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 7950006))
         Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 7950005))
-        ' (the program keeps one Stock Take tab, and lists the day's takes: a later test starts afresh)
-        page.Dispose()
-        Sql("DELETE FROM s3STOCKTAKEDETAIL WHERE sTAKEID IN (SELECT SYSID FROM s3STOCKTAKE WHERE sTAKENAME = ?)", "Yard count")
-        Sql("DELETE FROM s3STOCKTAKE WHERE sTAKENAME = ?", "Yard count")
     End Sub
 
     ' Stock Export writes the published items with their price in each range of the ticked
@@ -397,8 +391,7 @@ Public Class StockJobs
             7980012, 6001, "HG-9", "Hinge 9", 7980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
         Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
 
-        Dim page = OpenFresh("Goods In", "Delivery Notes")
-        Dim f = Session.Find(Of frmGoodsIn)(page)
+        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
         Picking(Sub() f.btSupFind.PerformClick())
@@ -430,7 +423,6 @@ Public Class StockJobs
         Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 7980000))
-        page.Dispose()   ' (the program keeps one Delivery Notes tab: a later test starts afresh)
     End Sub
 
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
@@ -489,9 +481,6 @@ Public Class StockJobs
         Dim group = Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
         Assert.Equal(DefaultGroupId(), group)
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
-        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
-        Sql("DELETE FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
-        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 7986001)
     End Sub
 
     ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
@@ -505,9 +494,6 @@ Public Class StockJobs
         Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
         Assert.Contains("Trade counter", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
         Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
-        ' (other tests of this session count the customer types: the type goes again)
-        Sql("DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID = ?", 7988001)
-        Sql("DELETE FROM s3CUSTOMERTYPES WHERE SYSID = ?", 7988001)
     End Sub
 
     ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
@@ -524,9 +510,6 @@ Public Class StockJobs
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
-        ' (Manufacturing's tests in this session count the machine groups: the group goes again)
-        Sql("DELETE FROM s3ROUTESTAGES WHERE rROUTECODE = ?", "EB1")
-        Sql("DELETE FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", 7989001)
     End Sub
 
     ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
@@ -573,6 +556,22 @@ Public Class StockJobs
         Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
         Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE SYSID = ?", 7991003))
         IO.File.Delete(file)
+    End Sub
+
+    ' M.R.P. orders what brings each range below its minimum back up to its maximum: an item with 2
+    ' in stock, a minimum of 5 and a maximum of 20 gets an M.R.P. order line of 18.
+    <Fact>
+    Public Sub MrpOrdersWhatIsBelowItsMinimum()
+        StockItemWithARange(7987000, "LEG4", "Chrome")
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
+        Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
+        Dim said = Saying(Sub() f.Button1.PerformClick())
+        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)
+        Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
+        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)))
+        Assert.Equal("7987002", Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000))
+        Assert.True(CBool(Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
+        Assert.Equal("Complete", f.lbMRP.Text)
     End Sub
 
     ' A default machine group, as Machine Management writes it, unless the session has one already.
