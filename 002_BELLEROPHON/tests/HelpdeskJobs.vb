@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it:
 ' the User Options, Reporting and Help Desk groups, the application menu and the main window's own.
-<Collection("Helpdesk")>
 Public Class HelpdeskJobs
+    Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
 
     Public Sub New(ByVal s As HelpdeskSession)
@@ -90,6 +90,35 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
     End Sub
 
+    ' Report Creation Tool: New, then Save As with a name, keeps the new report's layout in agREPORTS.
+    <Fact>
+    Public Sub ReportCreationToolSavesANewReport()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim tools = Session.Find(Of ToolStrip)(f.designPanel)
+        Dim button = Function(caption As String) tools.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = caption)
+        s.Boxes.Run(Sub() button("New").PerformClick())
+        ' the Save As dialog, answered as a user does: a name, then Save
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmReportDialog)().Where(Function(x) x.Visible).ToList()
+                                   t.Stop()
+                                   d.txtReport.Text = "Open jobs"
+                                   d.bttnAction.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() button("Save As").PerformClick())
+        t.Stop()
+        ' (the designer stand-in has no designer host, so the field list cannot be refreshed and
+        ' says "There was an error refreshing the field list.")
+        Assert.Equal("Report Saved Successfully", s.Boxes.Said.Last())
+        Assert.DoesNotContain("There was an error saving the query to the database", s.Boxes.Said.Skip(n))
+        Assert.Equal("Open jobs", f.lblReportName.Text)
+        Dim rs = Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
+    End Sub
+
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
     ' listed; with no mail server set up the program says the emails could not be sent.
     <Fact>
@@ -115,6 +144,129 @@ Public Class HelpdeskJobs
         Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
     End Sub
 
+    ' A customer as Customers' own Save New writes it: every text box saved, blank ones as ''.
+    Private Sub AddCustomer(ByVal sysId As Integer, ByVal no As Integer, ByVal name As String, ByVal address As String)
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            sysId, no, name, "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
+        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
+                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(sysId + 1), sysId, address, "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
+    End Sub
+
+    ' The row of a Help Desk job in the jobs grid, by its description.
+    Private Shared Function JobRow(ByVal jobs As frmCustServJobs, ByVal desc As String) As Integer
+        Return Enumerable.Range(0, jobs.gridviewJobs.RowCount).Where(Function(i) CStr(jobs.gridviewJobs.GetRowCellValue(i, "Job Desc")) = desc).DefaultIfEmpty(-1).First()
+    End Function
+
+    ' Help Desk: a job logged for a customer (once without an assignee, which Add refuses), later
+    ' given to another user of the department with a new status, then completed: Update, the
+    ' boxes, Save Changes, OK. The completed job gets its close date and leaves the list.
+    <Fact>
+    Public Sub HelpDeskAssignsMovesOnAndClosesACustomersJob()
+        Dim page = OpenFresh("Help Desk", "Help Desk")
+        Dim cs = Session.Find(Of frmCustServ)(page)
+        Dim jobs = Session.Find(Of frmCustServJobs)(page)
+        AddCustomer(900101, 77, "Bolt Ltd", "2 Mill Rd")
+        ' a second user of the department, as Maintenance's Add User writes it
+        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iUSERID = ?", s.Main.UserId).Fields("iDEPTID").Value)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900110, "BB", "Bob", "Brown")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900111, "Bob", "Brown", dept, 0, "BB", 900110, "False")
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        jobs.radiogroupRequest.SelectedIndex = 1
+        jobs.lookupNo.EditValue = 77
+        Assert.Equal("Bolt Ltd", jobs.lookupName.Text)
+        jobs.comboboxPriority.SelectedItem = "MEDIUM"
+        jobs.txtJobDesc.Text = "Boiler leaking"
+        jobs.memoNotes.Text = "Under the stairs"
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal({"The 'Assigned To' is not filled in. Please check."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("Add", cs.barbttnNew.Caption)
+        jobs.comboboxAssigned.SelectedItem = "System Administrator"
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Dim saved = Function(column As String) Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
+        Assert.Equal({"Customer", "77"}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
+
+        ' later, from Help Desk opened again: assign it to Bob and mark it being actioned
+        page = OpenFresh("Help Desk", "Help Desk")
+        cs = Session.Find(Of frmCustServ)(page)
+        jobs = Session.Find(Of frmCustServJobs)(page)
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
+        s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
+        Assert.Equal("Save Changes", cs.barbttnNew.Caption)
+        jobs.comboboxAssigned.SelectedItem = "Bob Brown"
+        jobs.comboboxStatus.SelectedItem = "BEING ACTIONED"
+        n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        ' (with no mail server set up, nor an address for Bob, the emails are not sent)
+        Assert.Equal({"Save Changes To Job?", "Error sending Confirmation email to Bolt Ltd.", "Bob Brown doesn't have an Email Address."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Assert.Equal("900110", CStr(saved("iASSIGNEDTO")))
+        Assert.Equal("BEING ACTIONED", CStr(Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
+        Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
+
+        ' close it
+        jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
+        s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
+        jobs.comboboxStatus.SelectedItem = "COMPLETED"
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal(Today, CDate(saved("DCLOSEDATE")).Date)
+        Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
+    End Sub
+
+    ' Help Desk's schedule shows the department's open jobs on their completion dates; the ribbon's
+    ' SLA filter (Filter Jobs) narrows it to the urgent job, and Clear Filters shows both again.
+    <Fact>
+    Public Sub HelpDeskScheduleFollowsTheRibbonFilters()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        ' two jobs as Help Desk's Add writes them
+        For Each j In {({"900201", "501", "URGENT", "Server down"}), ({"900202", "502", "LOW", "New mouse"})}
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+                "SELECT ?, ?, 1, 1, GETDATE() + 2, SYSHELPDESKPRIORITY, GETDATE(), '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = 'OPEN'), GETDATE(), '10:00:00', 'Staff', 'False', ? FROM agHELPDESKPRIORITY WHERE sPRIORITY = ?",
+                j(0), j(1), j(0), cs.myDeptID, j(3), j(2))
+        Next
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(2))
+        Dim sched = DirectCast(cs.tbMain.TabPages(2).Controls(0), frmCustServScheduler)
+        Dim shown = Function() sched.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject).Where(Function(t) t.StartsWith("Job 50")).OrderBy(Function(t) t).ToList()
+        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+        Assert.Equal(Today.AddDays(2), sched.SchedulerStorage1.Appointments.Items.First(Function(a) a.Subject = "Job 501: Server down").Start)
+        cs.comboBoxRibbonPriority.EditValue = "URGENT"
+        s.Boxes.Run(Sub() cs.bttnFilterJobs.PerformClick())
+        Assert.Equal({"Job 501: Server down"}, shown())
+        s.Boxes.Run(Sub() cs.bttnClearFilters.PerformClick())
+        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+    End Sub
+
+    ' Help Desk's Management page counts each user's jobs for the period: here Carl's job still
+    ' open and past its date, and his job completed today on time.
+    <Fact>
+    Public Sub HelpDeskManagementCountsEachUsersJobs()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900302, "Carl", "Cole", cs.myDeptID, 0, "CC", 900301, "False")
+        Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
+        For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+                "VALUES (?, ?, 900301, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Carl''s job')",
+                j(0), j(1), j(3), day(0), j(0), cs.myDeptID, j(2), day(0))
+        Next
+        ' (as Help Desk's Save Changes sets the close date of a completed job)
+        Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim m = DirectCast(cs.tbMain.TabPages(3).Controls(0), frmCustServManagement)
+        Dim row = Enumerable.Range(0, m.GridView1.RowCount).Single(Function(i) CStr(m.GridView1.GetRowCellValue(i, "Name")) = "Carl Cole")
+        Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
+        Assert.Equal({1, 2, 1, 1, 0}, cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))))
+    End Sub
+
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
     <Fact>
     Public Sub HelpDeskPagesOpen()
@@ -131,19 +283,13 @@ Public Class HelpdeskJobs
     ' Customers shows the first customer with its address and the number of customers.
     <Fact>
     Public Sub CustomersShowsTheFirstCustomer()
-        ' as Customers' own Save New writes them: every text box saved, blank ones as ''
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900004, 1, "Acme Ltd", "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
-        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
-                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(900005), 900004, "1 High St", "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
+        AddCustomer(900004, 1, "Acme Ltd", "1 High St")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Acme Ltd", f.txtCustName.Text)
         Assert.Equal("1 High St", f.txtAdd1.Text)
-        Assert.Equal("Customer Records (1)", f.lblCustCount.Text)
+        Assert.Equal("Customer Records (" & CStr(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
     End Sub
 
     ' System Options opens as a tab with the trial's own items (the licence hides the others), and

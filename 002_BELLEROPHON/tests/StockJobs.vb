@@ -1,0 +1,607 @@
+Imports System.Reflection
+Imports DevExpress.XtraNavBar
+
+' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
+' trial's licence gate by clicking its link as a user does, on data the tests enter.
+Public Class StockJobs
+    Implements IClassFixture(Of HelpdeskSession)
+    Private Const Stock As String = "Stock & M.R.P"
+    Private ReadOnly s As HelpdeskSession
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        Me.s = s
+    End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    Private Function Scalar(ByVal text As String, ParamArray values() As Object) As String
+        Return CStr(Sql(text, values).Fields(0).Value)
+    End Function
+
+    ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
+    ' group becomes the active one, as its header's click makes it, and the link is clicked.
+    Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
+            p.Dispose()
+        Next
+        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
+        s.Main.nbcMain.ActiveGroup = g
+        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Return s.Main.xtcMain.SelectedTabPage
+    End Function
+
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Private Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
+    End Sub
+
+    ' Clicks a button as a user does, once it is in view.
+    Private Function Click(ByVal b As Button) As List(Of String)
+        Reveal(b)
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
+        Return Saying(Sub() b.PerformClick())
+    End Function
+
+    ' A user's click on a check box of the program (the box inside the editor).
+    Private Sub Tick(ByVal c As DevExpress.XtraEditors.CheckEdit)
+        Dim box = c.Controls.OfType(Of CheckBox)().Single()
+        s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty}))
+    End Sub
+
+    ' A supplier as Suppliers saves one: every box saved, the blank ones as ''.
+    Private Sub Supplier(ByVal id As Integer, ByVal code As String, ByVal name As String)
+        Dim blank = {"sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE", "sCOUNTRY", "sPHONE", "sFAX", "sMOBILE", "sCONTACTTITLE",
+                     "sCONTACTFORENAME", "sCONTACTSURNAME", "sCONTACTJOB", "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2TITLE", "sCONTACT2JOB",
+                     "sWEBSITE", "sEMAIL", "sACCOUNTNUMBER"}
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
+            String.Join(", ", blank) & ") VALUES (?, ?, ?, ?, ?, ?, ?, '0', '0', 'False', 'True', 'False', 'False', 1" & String.Concat(blank.Select(Function(c) ", ''")) & ")",
+            id, code, name, s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+    End Sub
+
+    ' A published stock item with one range, as Stock Records writes it (its master and description
+    ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
+    Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
+        Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
+        Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
+    End Sub
+
+    ' A user's press of an editor's (first) button.
+    Private Sub Press(ByVal c As DevExpress.XtraEditors.ButtonEdit)
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() press.Invoke(c, {c.Properties.Buttons(0)}))
+    End Sub
+
+    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
+    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
+                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   name.Text = file
+                                   All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open").PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(All(Of T)(c))
+        Next
+        Return found
+    End Function
+
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
+    Private Function Picking(ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ' What the boxes said while a step ran.
+    Private Function Saying(ByVal stepToRun As Action) As List(Of String)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(stepToRun)
+        Return s.Boxes.Said.Skip(n).ToList()
+    End Function
+
+    ' Stock Types adds a type to its grid and refuses a second one of the same code.
+    <Fact>
+    Public Sub StockTypesAddsATypeAndRefusesADuplicate()
+        Dim f = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        f.txtCode.Text = "BOARD"
+        f.txtDesc.Text = "Boards"
+        Assert.Empty(Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal("Boards", Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
+        Assert.Contains("BOARD", Enumerable.Range(0, f.GridViewStockTypes.RowCount).Select(Function(i) CStr(f.GridViewStockTypes.GetRowCellValue(i, "Type Code"))))
+        f.txtDesc.Text = "Boards again"
+        Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, Saying(Sub() f.btnAddNew.PerformClick()))
+    End Sub
+
+    ' Colours saves a new colour after asking and wants every field filled.
+    <Fact>
+    Public Sub ColoursAddsAColour()
+        Dim f = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        f.tbColourName.Text = "Beech"
+        f.tbCode.Text = "BEE"
+        f.tbDescription.Text = "Light beech"
+        f.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, Saying(Sub() f.btAdd.PerformClick()))
+        Assert.Equal("BEE", Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
+        f.tbColourName.Text = "Walnut"
+        Assert.Equal({"Make sure all fields are filled corectly."}, Saying(Sub() f.btAdd.PerformClick()))
+    End Sub
+
+    ' Locations adds a location to its list; a blank Bay is refused.
+    <Fact>
+    Public Sub LocationsAddsALocation()
+        Dim f = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        f.tbBase.Text = "WH1"
+        f.tbRow.Text = "1"
+        f.tbRack.Text = "1"
+        f.tbBay.Text = "1"
+        Dim before = f.gvLocs.RowCount
+        Assert.Empty(Saying(Sub() f.btnAddLoc.PerformClick()))
+        Assert.Equal(before + 1, f.gvLocs.RowCount)
+        Assert.Equal((before + 1).ToString & " locations", f.lblLocCount.Text)
+        f.tbBay.Text = ""
+        Assert.Equal({"The Bay value cannot be blank."}, Saying(Sub() f.btnAddLoc.PerformClick()))
+    End Sub
+
+    ' Suppliers saves a new supplier after asking and shows it; a second one of the same code is refused.
+    <Fact>
+    Public Sub SuppliersAddsASupplier()
+        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        s.Boxes.Run(Sub() f.btnReset.PerformClick())
+        f.txtSuppName.Text = "Timber Co"
+        f.txtSuppCode.Text = "TIM01"
+        f.txtAdd1.Text = "1 Mill Lane"
+        Assert.Equal({"Save the New Supplier Details?"}, Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal("Timber Co", Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
+        Assert.Equal("TIM01", f.lblSUPPCODE.Text)
+        Assert.Equal(CStr(s.Main.UserId), Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
+        Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, Saying(Sub() f.btnAddNew.PerformClick()))
+    End Sub
+
+    ' Stock Records adds two items by code, finds the first by its code, amends its description and
+    ' copies it to a new code; a code that exists already is refused.
+    <Fact>
+    Public Sub StockRecordsAddsFindsAndCopiesItems()
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        Assert.Equal("Edit Mode", f.lbMode.Text)
+        For Each code In {"CAB600", "DOOR500"}
+            f.tbNewItem.Text = code
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Next
+        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
+        f.tbNewItem.Text = "CAB600"
+        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Click(f.btAddNewItem))
+        f.chkUnpublish.Checked = True
+        f.cbFuzzy.Checked = True
+        f.tbCode.Text = "cab"
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal("1", f.lblResults.Text)
+        Assert.Equal("CAB600", f.lProductCode.Text)
+        ' amend: a click on the short description opens its edit box; Enter saves it
+        Reveal(f.lShortDesc)
+        s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
+        Assert.True(f.EditBox.Visible)
+        f.EditBox.Text = "Cabinet 600 wide"
+        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
+        Assert.Equal("Cabinet 600 wide", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
+        f.tbCopytoCode.Text = "CAB601"
+        f.tbCopytoDesc.Text = "Cabinet 601"
+        Dim said = Click(f.btCopyCode)
+        Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
+        Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
+    End Sub
+
+    ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
+    ' current level, the location's count and the stock transactions follow.
+    <Fact>
+    Public Sub StockBookInOutMovesTheLevels()
+        StockItemWithARange(7920000, "SHELF1", "Classic")
+        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
+        f.txtCodeSearch.Text = "SHELF1"
+        Press(f.txtCodeSearch)
+        Assert.Equal(1, f.gvResults.RowCount)
+        Assert.Equal("Classic", CStr(f.gvRangeCol.GetRowCellValue(f.gvRangeCol.FocusedRowHandle, "Range")))
+        Tick(f.chkboxShowLocsForItem)
+        Tick(f.chkboxShowLocsForItem)
+        f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = "BINSHELF1")
+        f.txtQty.Value = 5
+        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Equal("5", f.txtCurr.Text)
+        Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
+        f.txtQty.Value = -2
+        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Equal("3", f.txtCurr.Text)
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
+        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
+        Dim moves As New List(Of String)
+        While Not rs.EOF
+            moves.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
+            rs.MoveNext()
+        End While
+        Assert.Equal({"5 BOOK IN", "-2 BOOK OUT"}, moves)
+    End Sub
+
+    ' Stock Transactions lists the moves of the last days with their type, range and user; a
+    ' search by user name finds them.
+    <Fact>
+    Public Sub StockTransactionsListsTheMoves()
+        StockItemWithARange(7930000, "RAIL1", "Modern")
+        For Each m In {New With {.Id = 7930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 7930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
+            ' as logTransaction writes a move
+            Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
+                m.Id, 7930000, 7930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
+        Next
+        Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
+        f.rdSearchBy.SelectedIndex = 3
+        f.txtSearch.Text = "ADMIN"
+        Assert.Empty(Saying(Sub() f.btnReloadGrid.PerformClick()))
+        Dim rows = Enumerable.Range(0, f.GridViewTrans.RowCount).Where(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "PRODUCT CODE")) = "RAIL1").
+            Select(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "MoveType")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Qty")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Range")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "CurrQtyAfter"))).OrderBy(Function(x) x).ToList()
+        Assert.Equal({"BOOK IN 7 Modern 7", "BOOK OUT -4 Modern 3"}, rows)
+    End Sub
+
+    ' A stock take counts what a location holds: listed, published, loaded back, the count of 3
+    ' entered where 5 were expected and the live stock updated: the location and the colour's
+    ' current level now hold 3.
+    <Fact>
+    Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
+        ' a made-in item in one colour, 5 of it at a location, as Stock Records and Book In/Out write them
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 7950001, "YARD", 2, "B", "1")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
+            7950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 7950003, 7950003, "PLINTH1", "Plinth")
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
+        Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
+        f.tcStockTake.SelectedTab = f.tbCreate
+        Assert.Equal({"Please fill in required data"}, Saying(Sub() f.btList.PerformClick()))
+        f.tbName.Text = "Yard count"
+        f.cbTakeType.SelectedItem = "Stock"
+        f.cbLocations.SelectedItem = "YARD"
+        Assert.Empty(Saying(Sub() f.btList.PerformClick()))
+        Assert.Equal(1, f.dgvStockList.Rows.Count)
+        Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, Saying(Sub() f.bPublish.PerformClick()))
+        f.dtLoadDate.Value = Today
+        f.dtFromDate.Value = Today
+        s.Boxes.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbLoadName, {EventArgs.Empty}))
+        f.tbLoadName.SelectedItem = "Yard count"
+        Assert.Empty(Saying(Sub() f.btLoad.PerformClick()))
+        Dim row = f.dgvStockList.Rows(0)
+        Assert.Equal("PLINTH1", CStr(row.Cells("Our Code").Value))
+        row.Cells(7).Value = 3
+        Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, Saying(Sub() f.btUpdate.PerformClick()))
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 7950006))
+        Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 7950005))
+    End Sub
+
+    ' Stock Export writes the published items with their price in each range of the ticked
+    ' catalogues to the file a user names; with no catalogue ticked it asks for one.
+    <Fact>
+    Public Sub StockExportWritesTheItemsToAFile()
+        StockItemWithARange(7960000, "WORKTOP1", "Country")
+        Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
+        Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
+        notRequired.Checked = False
+        Assert.Equal({"You must at least tick one Catalogue Type."}, Saying(Sub() f.btnExports.PerformClick()))
+        notRequired.Checked = True
+        ' every published item: not only those in the guide, of any room
+        f.cboxAvail.Checked = False
+        f.cboxKit.Checked = False
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & s.Main.UserId & ".csv")
+        IO.File.Delete(file)
+        Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
+        Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
+        Assert.Contains("Country (7960002),", lines(0))
+        Dim col = lines(0).Split(","c).ToList().IndexOf("Country (7960002)")
+        Dim item = lines.Single(Function(l) l.StartsWith("WORKTOP1,")).Split(","c)
+        Assert.Equal({"WORKTOP1", "WORKTOP1 item", "Type of WORKTOP1"}, item.Take(3))
+        Assert.Equal("20", item(col))
+        IO.File.Delete(file)
+    End Sub
+
+    ' Supplier Stock Import reads a supplier's file in the layout of its own export: a new code is
+    ' added with its range price and the supplier's code for it; a line naming a supplier that does
+    ' not exist is skipped.
+    <Fact>
+    Public Sub SupplierStockImportAddsTheFilesItems()
+        ' the supplier and range as Suppliers and Ranges write them, and a stock type
+        Supplier(7970001, "IMP01", "Import Supplies")
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
+        Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
+        IO.File.WriteAllLines(file, {head.TrimEnd(","c),
+            "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
+            "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
+        Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
+        Assert.Equal({"You haven't selected a Stock File to Import."}, Saying(Sub() f.btnAddProds.PerformClick()))
+        WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
+        Dim said = Saying(Sub() f.btnAddProds.PerformClick())
+        Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
+        Assert.Contains("Codes Added: 1", said.Last())
+        Assert.Contains("Codes Skipped: 1", said.Last())
+        Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
+        Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
+        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 7970002))
+        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 7970001))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        IO.File.Delete(file)
+    End Sub
+
+    ' Goods In: a delivery note of a supplier is made, the purchase order it brings is linked to it,
+    ' and its line is booked in: the order line is received, the order closed, and the item's range
+    ' gains the stock it had on order.
+    <Fact>
+    Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
+        StockItemWithARange(7980000, "HINGE9", "Standard")
+        ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
+        Supplier(7980010, "HGS", "Hinge Supplies")
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            7980011, 6001, 7980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
+            7980012, 6001, "HG-9", "Hinge 9", 7980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
+
+        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
+        Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        f.tbSup.Text = "Hinge"
+        Picking(Sub() f.btSupFind.PerformClick())
+        Picking(Sub() f.btRecBy.PerformClick())
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbDispatch.Text = "DN-77"
+        f.tbTime.Text = "09:30:00"
+        Assert.Equal({"Created Note"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        Dim note = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "DN-77")
+        s.Boxes.Run(Sub() note.Selected = True)
+        Assert.Equal("Hinge Supplies", f.tbSup.Text)
+        f.tbRelPo.Text = "6001"
+        Picking(Sub() f.btRelPo.PerformClick())
+        Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
+        ' (the note's list of orders shows only orders made for a customer; this one is for stock)
+        Assert.Equal("7980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+
+        s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
+        Assert.Equal(1, f.lvUpdate.Items.Count)
+        s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
+        Assert.Equal("6", f.tbReq.Text)
+        f.tbQTYREC.Text = "6"
+        Dim no As New MessageBoxes(2)   ' no labels printed
+        no.Run(Sub() f.btUpdate.PerformClick())
+        Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
+        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
+        Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
+        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 7980000))
+    End Sub
+
+    ' Stock Valuations values a bought-in item at its default supplier's cost times its current
+    ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
+    <Fact>
+    Public Sub StockValuationsFollowTheLevel()
+        StockItemWithARange(7990000, "PANEL9", "Panel")
+        ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
+        Supplier(7990010, "PNL", "Panel Supplies")
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 7990011, 7990010, 7990002, 7990000)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+            7990012, 7990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 7990003)
+        Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
+        f.txtStockSearch.Text = "PANEL9"
+        Dim value = Function()
+                        Assert.Empty(Saying(Sub() f.btnRefreshView.PerformClick()))
+                        Dim v = f.GridViewValues
+                        Assert.Equal(1, v.RowCount)
+                        Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
+                    End Function
+        Assert.Equal("Panel|0|Current level zero.", value())
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
+        Assert.Equal("Panel|40|", value())
+        f.txtStockSearch.Text = "NOSUCH"
+        Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
+    End Sub
+
+    ' Expected/Overdue Deliveries shows, on the day a purchase order is due, its supplier with the
+    ' order (its number and the supplier's reference).
+    <Fact>
+    Public Sub ExpectedDeliveriesShowTodaysOrders()
+        Supplier(7985010, "EXP", "Expected Supplies")
+        ' an ordered purchase order due today, as Purchasing leaves it
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+            7985011, 6101, 7985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+        Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
+        Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
+        Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
+        Assert.Equal({"6101 - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+    End Sub
+
+    ' Route Maintenance adds a route type to the default machine group and lists it; a route type
+    ' with no name is refused.
+    <Fact>
+    Public Sub RouteMaintenanceAddsARouteType()
+        DefaultMachineGroup(7986001, "Cutting")
+        Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
+        f.txtroutename.Text = "Cut and edge"
+        f.ChkX.Checked = True
+        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Assert.Empty(said)
+        Dim v = f.GvRouteTypes
+        Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
+        Dim group = Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
+        Assert.Equal(DefaultGroupId(), group)
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
+    End Sub
+
+    ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
+    <Fact>
+    Public Sub StockBlockingTakesACustomerType()
+        ' a customer type as Divisions/Customer Types writes it
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 7988001, "TRD", "Trade counter")
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
+        Dim v = f.gvCustTypes
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
+        Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Assert.Contains("Trade counter", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
+        Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
+    End Sub
+
+    ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
+    ' one with a field left empty is refused.
+    <Fact>
+    Public Sub RoutesAddsARouteStage()
+        DefaultMachineGroup(7989001, "Edging")
+        Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
+        f.tbRoute.Text = "Edge band"
+        f.tbCode.Text = "EB1"
+        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
+        f.tbCost.Text = "2.5"
+        Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
+        Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
+        Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
+    End Sub
+
+    ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
+    ' picked from its list. (No screen enters price groups, so a new range stops there; see the report.)
+    <Fact>
+    Public Sub RangesWantAPriceGroupAndCatalogueType()
+        Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        f.txtRangeName.Text = "Oak Shaker"
+        Dim refusal = "You must Enter a Range Name, Price Group and Catalogue Type for the New Range."
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Picking(Sub() f.btLUCatType.PerformClick())
+        Assert.Equal("NOT REQUIRED", f.txtCatType.Text)
+        Assert.Equal("1", f.lblCatTypeID.Text)
+        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+    End Sub
+
+    ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
+    ' ticked details of the supplier's code: its description, retail and commercial costs and the
+    ' range's list price.
+    <Fact>
+    Public Sub UpdateProductsUpdatesTheSuppliersPrices()
+        StockItemWithARange(7991000, "KNOB3", "Brass")
+        Supplier(7991010, "KNB", "Knob Supplies")
+        ' the supplier's code for the item, as the Stock Records supplier tab writes it
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+            7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & s.Main.UserId & ".csv")
+        IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
+        Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
+        WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        Assert.Equal(file, f.tbFileName.Text)
+        s.Boxes.Run(Sub() f.Button1.PerformClick())
+        Assert.Equal("K-3", CStr(f.dgvImp.Rows(0).Cells("SUPPCODE").Value))
+        For Each c In {f.cbUseSuppID, f.cbDesc, f.cbRetail, f.cbComm, f.cbList}
+            c.Checked = True
+        Next
+        Dim said = Saying(Sub() f.Button2.PerformClick())
+        Assert.Equal("Are you Sure you want to Update the Supplier Information?", said.First())
+        ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
+        ' reads, ends the run with the program's "Problem with update", as it would on Windows)
+        Assert.StartsWith("Problem with update", said.Last())
+        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE SYSID = ?", 7991011)
+        Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
+        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE SYSID = ?", 7991003))
+        IO.File.Delete(file)
+    End Sub
+
+    ' M.R.P. orders what brings each range below its minimum back up to its maximum: an item with 2
+    ' in stock, a minimum of 5 and a maximum of 20 gets an M.R.P. order line of 18.
+    <Fact>
+    Public Sub MrpOrdersWhatIsBelowItsMinimum()
+        StockItemWithARange(7987000, "LEG4", "Chrome")
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
+        Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
+        Dim said = Saying(Sub() f.Button1.PerformClick())
+        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)
+        Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
+        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)))
+        Assert.Equal("7987002", Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000))
+        Assert.True(CBool(Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
+        Assert.Equal("Complete", f.lbMRP.Text)
+    End Sub
+
+    ' A default machine group, as Machine Management writes it, unless the session has one already.
+    Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
+        If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
+            Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
+        End If
+    End Sub
+
+    ' The default machine group the route screens take: the first of the default ones by name, last first.
+    Private Function DefaultGroupId() As String
+        Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
+    End Function
+
+    ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
+    Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
+                                   said.Add(String.Join(" ", All(Of Control)(d).Select(Function(c) c.Text)))
+                                   d.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            said.AddRange(Saying(stepToRun))
+        Finally
+            t.Stop()
+        End Try
+        Return said
+    End Function
+End Class
