@@ -45,8 +45,7 @@ Public MustInherit Class AnalysisHrItSteps
     End Sub
 
     ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
-    ' click makes it, and the link is clicked. The job's tab (the program keeps one of each) is
-    ' closed first.
+    ' click makes it, and the link is clicked.
     Protected Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
         Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
         Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
