@@ -401,6 +401,27 @@ Public Class SystemOptionsJobs
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ' My Shortcuts (the desktop menu's) lists the screens open in tabs for a new shortcut; the
+    ' icons to go with it came without their images, so none can be picked and the preview asks
+    ' for one.
+    <Fact>
+    Public Sub MyShortcutsListsTheOpenScreens()
+        s.Open("User Options", "My Customisation")
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Shortcuts").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
+        Assert.Equal("My Shortcuts", s.Main.xtcMain.SelectedTabPage.Text)
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() Click(f.newShortcutBtn))
+        Assert.Contains("My Customisation", Enumerable.Range(0, f.ListBoxControl1.Items.Count).Select(Function(i) CStr(f.ListBoxControl1.Items(i))))
+        f.ListBoxControl1.SelectedItem = "My Customisation"
+        Assert.Equal(0, f.ImageListBoxControl1.Items.Count)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
+        Assert.Equal({"Please select a valid screen and an icon"}, s.Boxes.Said.Skip(n))
+    End Sub
+
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
     ' Interaction when another user did.
     <Fact>
