@@ -319,6 +319,25 @@ Public Class SystemOptionsJobs
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
 
+    ' Report Admin (which this edition hides) groups a division's reports by customer type; the same
+    ' division again is refused.
+    <Fact>
+    Public Sub ReportAdminGroupsADivisionByCustomerType()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = Screen(Of frmIntakeAnalysisAdmin)(m, m.bbiReportAdmin)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.cbDivision.SelectedItem = "Retail"
+            f.cbGrouping.SelectedItem = "Customer Type"
+            f.lbCustTypes.SetItemChecked(0, True)
+            s.Boxes.Run(Sub() Click(f.btnAddGroup))
+        Next
+        Assert.Equal({"The Division Retail is already setup within the system, please use the update button."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT g.GROUPID, t.DESCRIPTION FROM AGREPORTDIVISIONGROUPINGS g JOIN s3STAFFDIVISIONS d ON d.SYSID = g.IDIVISIONID JOIN s3CUSTOMERTYPES t ON CAST(t.SYSID AS varchar(20)) = g.GROUPFILTER WHERE d.DIVISION = ?", "Retail")
+        Assert.Equal({"Customer Type", "End User"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
