@@ -319,6 +319,25 @@ Public Class SystemOptionsJobs
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
 
+    ' Report Admin (which this edition hides) groups a division's reports by customer type; the same
+    ' division again is refused.
+    <Fact>
+    Public Sub ReportAdminGroupsADivisionByCustomerType()
+        Dim m = SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = Screen(Of frmIntakeAnalysisAdmin)(m, m.bbiReportAdmin)
+        Dim n = s.Boxes.Said.Count
+        For Each i In {1, 2}
+            f.cbDivision.SelectedItem = "Retail"
+            f.cbGrouping.SelectedItem = "Customer Type"
+            f.lbCustTypes.SetItemChecked(0, True)
+            s.Boxes.Run(Sub() Click(f.btnAddGroup))
+        Next
+        Assert.Equal({"The Division Retail is already setup within the system, please use the update button."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT g.GROUPID, t.DESCRIPTION FROM AGREPORTDIVISIONGROUPINGS g JOIN s3STAFFDIVISIONS d ON d.SYSID = g.IDIVISIONID JOIN s3CUSTOMERTYPES t ON CAST(t.SYSID AS varchar(20)) = g.GROUPFILTER WHERE d.DIVISION = ?", "Retail")
+        Assert.Equal({"Customer Type", "End User"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
@@ -399,6 +418,27 @@ Public Class SystemOptionsJobs
     ' skips a control that is hidden, or when another control's validation holds the focus).
     Friend Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' My Shortcuts (the desktop menu's) lists the screens open in tabs for a new shortcut; the
+    ' icons to go with it came without their images, so none can be picked and the preview asks
+    ' for one.
+    <Fact>
+    Public Sub MyShortcutsListsTheOpenScreens()
+        s.Open("User Options", "My Customisation")
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Shortcuts").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
+        Assert.Equal("My Shortcuts", s.Main.xtcMain.SelectedTabPage.Text)
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() Click(f.newShortcutBtn))
+        Assert.Contains("My Customisation", Enumerable.Range(0, f.ListBoxControl1.Items.Count).Select(Function(i) CStr(f.ListBoxControl1.Items(i))))
+        f.ListBoxControl1.SelectedItem = "My Customisation"
+        Assert.Equal(0, f.ImageListBoxControl1.Items.Count)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
+        Assert.Equal({"Please select a valid screen and an icon"}, s.Boxes.Said.Skip(n))
     End Sub
 
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
