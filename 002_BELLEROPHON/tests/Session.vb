@@ -10,6 +10,7 @@ Public MustInherit Class Session
     Public ReadOnly Boxes As New MessageBoxes()
 
     Protected Sub New(ByVal helpdesk As Boolean, ByVal crm As Boolean)
+        Dim before = Application.OpenForms.OfType(Of frmBellerophon)().ToList()   ' a window an earlier session left open
         Dim db = If(crm, "bellcrm", "bellhd") & DateTime.Now.ToString("MMddHHmmssfff")
         For i As Integer = 1 To 2   ' the first click creates the database, the second logs in
             Dim login = LoginTests.OpenLogin(db, LoginTests.FirstUser, LoginTests.FirstPassword)
@@ -17,7 +18,7 @@ Public MustInherit Class Session
             login.chCRM.Checked = crm
             Boxes.Run(Sub() login.button1.PerformClick())
         Next
-        Main = Application.OpenForms.OfType(Of frmBellerophon)().Single(Function(f) f.Visible)
+        Main = Application.OpenForms.OfType(Of frmBellerophon)().Single(Function(f) f.Visible AndAlso Not before.Contains(f))
     End Sub
 
     ' Clicks a navigation item as shown on screen: its group's header, then its link.
