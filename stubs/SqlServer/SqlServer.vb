@@ -23,9 +23,10 @@ Namespace SqlServerStandIn
 
         ' Provider=sqloledb;Data Source=S;Initial Catalog=D;User ID=U;pwd=P: host S (this machine's
         ' names: 127.0.0.1), database D in lower case (none or master: postgres), port $PGPORT or 5432.
-        ' Without a User ID (Integrated Security, Trusted_Connection): role $PGUSER (postgres), $PGPASSWORD.
+        ' Integrated Security / Trusted_Connection (SQL Server then ignores User ID and pwd) or no User ID:
+        ' role $PGUSER (postgres), $PGPASSWORD.
         Public Shared Function ConnectionString(oleDbString As String) As String
-            Dim host = "", db = "", user = "", pwd = "", timeout = ""
+            Dim host = "", db = "", user = "", pwd = "", timeout = "", trusted = False
             For Each part In oleDbString.Split(";"c)
                 Dim i = part.IndexOf("="c)
                 If i < 0 Then Continue For
@@ -43,6 +44,8 @@ Namespace SqlServerStandIn
                         pwd = v
                     Case "connect timeout", "connection timeout", "timeout"
                         timeout = v
+                    Case "integrated security", "trusted_connection"
+                        trusted = {"sspi", "true", "yes"}.Contains(v.ToLowerInvariant())
                 End Select
             Next
             host = Regex.Replace(host, "^tcp:|[\\,].*$", "", RegexOptions.IgnoreCase)
@@ -53,7 +56,7 @@ Namespace SqlServerStandIn
             b.Host = host
             b.Port = CInt(If(Environment.GetEnvironmentVariable("PGPORT"), "5432"))
             b.Database = If(db = "" OrElse db.Equals("master", StringComparison.OrdinalIgnoreCase), "postgres", db.ToLowerInvariant())
-            If user = "" Then
+            If user = "" OrElse trusted Then
                 b.Username = If(Environment.GetEnvironmentVariable("PGUSER"), "postgres")
                 pwd = Environment.GetEnvironmentVariable("PGPASSWORD")
             Else
@@ -166,6 +169,12 @@ Namespace SqlServerStandIn
                 End If
             Loop
             Dim s = Regex.Replace(sb.ToString(), "\bN(?=\x01)", "", Opt)
+            ' DECLARE @v type SELECT @v = COALESCE(@v + sep, '') + x FROM ... SELECT f(@v): f of the x joined by sep
+            Dim lst = Regex.Match(s, "^\s*DECLARE\s+@(\w+)\s+(\w+(\s*\(\s*\d+\s*\))?)\s+SELECT\s+@\1\s*=\s*COALESCE\s*\(\s*@\1\s*\+\s*(\x01\d+\x02)\s*,\s*\x01\d+\x02\s*\)\s*\+\s*(.+?)\s+(FROM\s+.+)\s+SELECT\s+(.+?)[\s;]*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If lst.Success Then
+                Dim joined = "CAST((SELECT string_agg(v, " & lst.Groups(4).Value & ") FROM (SELECT " & lst.Groups(5).Value & " AS v " & lst.Groups(6).Value & ") tsql_list) AS " & lst.Groups(2).Value & ")"
+                s = "SELECT " & Regex.Replace(lst.Groups(7).Value, "@" & lst.Groups(1).Value & "\b", Function(m) joined, RegexOptions.IgnoreCase)
+            End If
             ' x AS 'name' names a column as x AS [name] does; a bare LIMIT is a column (T-SQL has no such word)
             s = Regex.Replace(s, "\bAS\s+\x01(\d+)\x02", Function(m)
                                                              Dim a = lits(CInt(m.Groups(1).Value))
