@@ -45,8 +45,15 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
         Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 930007, "Showroom", "SHOW1", 1)
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?)", 930010, "TRADE", "Trade")
+        ' (as Sales Outlets saves an outlet: its figures and each text box, blank ones as '')
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO, CREDITLIMIT, STATUS, TYPE, DISCOUNT, DISPDISC, MARKUP) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930007, "Showroom", "SHOW1", 930007, 0, 1, 930010, 0, 0, 0)
+        Dim cols = {"ADDRESS1", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "POSTCODE", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE", "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
+        Sql("INSERT INTO s3SALESOUTLETSADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(930011), 930007}.Concat(cols.Select(Function(c) CObj(""))).ToArray())
+        ' (as Divisions/Customer Types saves a type: its discount, division, options and colours)
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONID, bSOAUTOCALC, bUSEOUTLETDISC, bUSECREDCHECK, bLIMITDELDATES, bOVERIDEDISC, bACKCHECK, iFCOL, iBCOL, sTEXT) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930010, "TRADE", "Trade", 0, 0, "False", "False", "False", "False", "False", "False", -16777216, -1, "")
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
         ' the standard and zero rates in Currency/VAT Maint.)
         Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
