@@ -326,8 +326,8 @@ Public Class FinanceJobs
         ' a day, a van of 20 units on that day's route
         Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 935020, "East", "Hull", "True", "False", "False")
         Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 935021, 935020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            935022, 935021, "True", "False", "False", "False", day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            935022, 935021, (CInt(day.DayOfWeek) + 6) Mod 7 + 1, day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
         Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
         Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
@@ -361,8 +361,8 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
         Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
         Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            936022, 936021, "True", "False", "False", "False", Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            936022, 936021, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
         Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         EnterReport(936025, "PRE-DELNOTE")
@@ -416,5 +416,26 @@ Public Class FinanceJobs
                     Assert.Empty(s.Boxes.Said.Skip(n))
                 End Sub)
         Assert.IsType(Of frmPOInv)(Open("Finance", "PO Invoicing").Controls(0))
+    End Sub
+    ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
+    ' no day ticked the program says so.
+    <Fact>
+    Public Sub RouteSchedulesSchedulesARouteWeekly()
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE, rADDBY, rADATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmDispSched)(Open("Dispatch", "Route Schedules"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        f.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "South").Selected = True
+        f.rbWeekly.Checked = True
+        f.dtpStartDate.Value = Today
+        f.dtpEndDate.Value = Today.AddDays(27)
+        s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
+        Assert.Equal("You must tick at least one day to accompany the Route Schedule Choice.", s.Boxes.Said.Last())
+        f.chkboxWed.Checked = True
+        s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
+        Assert.Equal({"You must tick at least one day to accompany the Route Schedule Choice.", "Save this Route Schedule?", "The Route Schedule has been Saved."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID WHERE i.sSCHEDID = ?", 938020)
+        Assert.Equal("4", CStr(rs.Fields(0).Value))
     End Sub
 End Class
