@@ -1,17 +1,13 @@
 Imports System.Reflection
-Imports DevExpress.XtraNavBar
-Imports Xunit.Abstractions
 
 ' Jobs of the Finance group, the Purchasing menu and the Dispatch group (see ../shared/notes/jobs.md),
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
 <Collection("Helpdesk")>
 Public Class FinanceJobs
     Private ReadOnly s As HelpdeskSession
-    Private ReadOnly out As ITestOutputHelper
 
-    Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
+    Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
-        Me.out = out
     End Sub
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
@@ -25,10 +21,10 @@ Public Class FinanceJobs
     ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
     ' click makes it, and the link is clicked.
     Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
+        Dim g = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
         s.Main.nbcMain.ActiveGroup = g
-        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
         Return s.Main.xtcMain.SelectedTabPage
     End Function
