@@ -230,18 +230,36 @@ Public Class FinanceJobs
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
     ' refused.
     <Fact>
-    Public Sub PurchasingSavesAndAuthorisesAPurchaseOrder()
+    Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
         EnterCustomer(934100, "Dale Builders")
         Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
         AsBuyer(Sub()
                     NewPurchaseOrder()
                     AuthorisePurchaseOrder()
+                    InvoicePurchaseOrder()
                 End Sub)
     End Sub
 
+    ' PO Invoicing lists the purchase order once ordered (as All PO's marks it); Set All Invoiced
+    ' (confirmed) invoices its line in full.
+    Private Sub InvoicePurchaseOrder()
+        Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmPOInv)(Open("Finance", "PO Invoicing"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
+        Dim row = Enumerable.Range(0, f.gvPOs.RowCount).Single(Function(i) CStr(f.gvPOs.GetRowCellValue(i, "PO No")) = "1")
+        Assert.Equal("10", CStr(f.gvPOs.GetRowCellValue(row, "UnInvQty")))
+        s.Boxes.Run(Sub() f.gvPOs.FocusedRowHandle = row)
+        Assert.Equal(1, f.gvItems.RowCount)
+        s.Boxes.Run(Sub() f.btnSetAllInv.PerformClick())
+        Assert.Equal({"Are you sure you want to set all items as invoiced?"}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
+        Assert.Equal({"10", "1"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
     ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
-    ' password (wrong ones are refused); the ticked line is authorised.
+    ' password (wrong ones are refused); the ticked line is authorised, then the order (Authorised).
     Private Sub AuthorisePurchaseOrder()
         Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
@@ -266,9 +284,11 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
         Assert.Equal("Edit Mode", f.lblStatus.Text)
         s.Boxes.Run(Sub() f.lviewItems.Items(0).Checked = True)
+        s.Boxes.Run(Sub() f.rbAuth.Checked = True)
         Assert.Equal({"The letters entered are not valid. Edit mode Aborted."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
         Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("Y", CStr(Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
     End Sub
 
     ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.

@@ -186,8 +186,9 @@ Namespace DevExpress.XtraGrid.Columns
             Return List.IndexOf(c)
         End Function
 
+        ' A column made for a field is named col and the field's letters and digits ("Inv Qty": colInvQty).
         Friend Function Add(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.Name = "col" & fieldName, .FieldName = fieldName}
+            Dim c As New GridColumn With {.Name = "col" & String.Concat(fieldName.Where(Function(ch) Char.IsLetterOrDigit(ch) OrElse ch = "_"c)), .FieldName = fieldName}
             c.mView = mView
             List.Add(c) : mView.VisibleOrder.Add(c)
             Return c
