@@ -1,17 +1,13 @@
 Imports System.Reflection
-Imports DevExpress.XtraNavBar
-Imports Xunit.Abstractions
 
 ' Jobs of the Finance group, the Purchasing menu and the Dispatch group (see ../shared/notes/jobs.md),
 ' each opened by clicking its link behind the trial's gate, on data a user enters.
 Public Class FinanceJobs
     Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
-    Private ReadOnly out As ITestOutputHelper
 
-    Public Sub New(ByVal s As HelpdeskSession, ByVal out As ITestOutputHelper)
+    Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
-        Me.out = out
     End Sub
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
@@ -25,10 +21,10 @@ Public Class FinanceJobs
     ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
     ' click makes it, and the link is clicked.
     Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
+        Dim g = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
         s.Main.nbcMain.ActiveGroup = g
-        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
         Return s.Main.xtcMain.SelectedTabPage
     End Function
@@ -45,8 +41,15 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
         Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO) VALUES (?, ?, ?, ?)", 930007, "Showroom", "SHOW1", 1)
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?)", 930010, "TRADE", "Trade")
+        ' (as Sales Outlets saves an outlet: its figures and each text box, blank ones as '')
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO, CREDITLIMIT, STATUS, TYPE, DISCOUNT, DISPDISC, MARKUP) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930007, "Showroom", "SHOW1", 930007, 0, 1, 930010, 0, 0, 0)
+        Dim cols = {"ADDRESS1", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "POSTCODE", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE", "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
+        Sql("INSERT INTO s3SALESOUTLETSADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+            {CObj(930011), 930007}.Concat(cols.Select(Function(c) CObj(""))).ToArray())
+        ' (as Divisions/Customer Types saves a type: its discount, division, options and colours)
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONID, bSOAUTOCALC, bUSEOUTLETDISC, bUSECREDCHECK, bLIMITDELDATES, bOVERIDEDISC, bACKCHECK, iFCOL, iBCOL, sTEXT) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            930010, "TRADE", "Trade", 0, 0, "False", "False", "False", "False", "False", "False", -16777216, -1, "")
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
         ' the standard and zero rates in Currency/VAT Maint.)
         Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
@@ -227,18 +230,36 @@ Public Class FinanceJobs
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
     ' refused.
     <Fact>
-    Public Sub PurchasingSavesAndAuthorisesAPurchaseOrder()
+    Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
         EnterCustomer(934100, "Dale Builders")
         Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
         AsBuyer(Sub()
                     NewPurchaseOrder()
                     AuthorisePurchaseOrder()
+                    InvoicePurchaseOrder()
                 End Sub)
     End Sub
 
+    ' PO Invoicing lists the purchase order once ordered (as All PO's marks it); Set All Invoiced
+    ' (confirmed) invoices its line in full.
+    Private Sub InvoicePurchaseOrder()
+        Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmPOInv)(Open("Finance", "PO Invoicing"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
+        Dim row = Enumerable.Range(0, f.gvPOs.RowCount).Single(Function(i) CStr(f.gvPOs.GetRowCellValue(i, "PO No")) = "1")
+        Assert.Equal("10", CStr(f.gvPOs.GetRowCellValue(row, "UnInvQty")))
+        s.Boxes.Run(Sub() f.gvPOs.FocusedRowHandle = row)
+        Assert.Equal(1, f.gvItems.RowCount)
+        s.Boxes.Run(Sub() f.btnSetAllInv.PerformClick())
+        Assert.Equal({"Are you sure you want to set all items as invoiced?"}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
+        Assert.Equal({"10", "1"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
     ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
-    ' password (wrong ones are refused); the ticked line is authorised.
+    ' password (wrong ones are refused); the ticked line is authorised, then the order (Authorised).
     Private Sub AuthorisePurchaseOrder()
         Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
@@ -263,9 +284,11 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnEditMode.PerformClick())
         Assert.Equal("Edit Mode", f.lblStatus.Text)
         s.Boxes.Run(Sub() f.lviewItems.Items(0).Checked = True)
+        s.Boxes.Run(Sub() f.rbAuth.Checked = True)
         Assert.Equal({"The letters entered are not valid. Edit mode Aborted."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
         Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("Y", CStr(Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
     End Sub
 
     ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
@@ -319,8 +342,8 @@ Public Class FinanceJobs
         ' a day, a van of 20 units on that day's route
         Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 935020, "East", "Hull", "True", "False", "False")
         Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 935021, 935020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            935022, 935021, "True", "False", "False", "False", day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            935022, 935021, (CInt(day.DayOfWeek) + 6) Mod 7 + 1, day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
         Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
         Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
@@ -354,8 +377,8 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
         Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
         Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sONEOFF, sWEEK, sBIWEEK, sMONTH, sSTARTDATE, sENDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            936022, 936021, "True", "False", "False", "False", Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            936022, 936021, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
         Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         EnterReport(936025, "PRE-DELNOTE")
@@ -409,5 +432,26 @@ Public Class FinanceJobs
                     Assert.Empty(s.Boxes.Said.Skip(n))
                 End Sub)
         Assert.IsType(Of frmPOInv)(Open("Finance", "PO Invoicing").Controls(0))
+    End Sub
+    ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
+    ' no day ticked the program says so.
+    <Fact>
+    Public Sub RouteSchedulesSchedulesARouteWeekly()
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE, rADDBY, rADATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        Dim n = s.Boxes.Said.Count
+        Dim f = Session.Find(Of frmDispSched)(Open("Dispatch", "Route Schedules"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        f.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "South").Selected = True
+        f.rbWeekly.Checked = True
+        f.dtpStartDate.Value = Today
+        f.dtpEndDate.Value = Today.AddDays(27)
+        s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
+        Assert.Equal("You must tick at least one day to accompany the Route Schedule Choice.", s.Boxes.Said.Last())
+        f.chkboxWed.Checked = True
+        s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
+        Assert.Equal({"You must tick at least one day to accompany the Route Schedule Choice.", "Save this Route Schedule?", "The Route Schedule has been Saved."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID WHERE i.sSCHEDID = ?", 938020)
+        Assert.Equal("4", CStr(rs.Fields(0).Value))
     End Sub
 End Class
