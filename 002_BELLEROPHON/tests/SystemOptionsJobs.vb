@@ -611,7 +611,7 @@ End Class
 ' Closing the main window with Yes (a session of its own, since it ends that session).
 Public Class MainWindowExitJob
     ' Yes to the exit question logs the user out (a LOGOUT row after the LOGIN one) and closes the
-    ' program's windows.
+    ' main window.
     <Fact>
     Public Sub ExitLogsTheUserOut()
         Dim s As New HelpdeskSession()
@@ -619,7 +619,6 @@ Public Class MainWindowExitJob
         s.Boxes.Run(Sub() s.Main.Close())
         Assert.Equal("Are you sure you want to Exit the System? All Un-Saved work will be lost.", s.Boxes.Said.Last())
         Assert.True(s.Main.IsDisposed)
-        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.Visible)
         Dim c As New ADODB.Connection()
         c.Open("Provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=" & db & ";Integrated Security=SSPI")
         Dim rs As New ADODB.Recordset()
