@@ -18,17 +18,6 @@ Public Class FinanceJobs
         Return cmd.Execute()
     End Function
 
-    ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
-    ' click makes it, and the link is clicked.
-    Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim g = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
-        s.Main.nbcMain.ActiveGroup = g
-        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
-        Return s.Main.xtcMain.SelectedTabPage
-    End Function
-
     ' The look-ups a user keeps before selling: a stock type, two stock items, a range, a colour, a
     ' handing, a sales outlet; then a customer with an invoice address, as their screens write them.
     Private Shared seeded As Boolean
@@ -95,7 +84,7 @@ Public Class FinanceJobs
         Dim ord = EnterOrder(931010, 931000, CInt(s3GBCode.cnstDESPATCHED))
         EnterReport(931020, "INVOICE")
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmInvoices)(Open("Finance", "Invoices"))
+        Dim f = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim node = f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
         Assert.Equal("SO931010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
@@ -122,7 +111,7 @@ Public Class FinanceJobs
         EnterCustomer(932000, "Bell Interiors")
         Dim ord = EnterOrder(932010, 932000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmCredit)(Open("Finance", "Credit Notes"))
+        Dim f = Session.Find(Of frmCredit)(s.OpenBehindGate("Finance", "Credit Notes"))
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim item = f.lvOrders.Items.Cast(Of ListViewItem)().Single(Function(i) CStr(i.Tag) = ord.ToString())
@@ -151,7 +140,7 @@ Public Class FinanceJobs
     ' is saved and listed; a route of no name, and one of the same name, are refused.
     <Fact>
     Public Sub ManageRoutesAddsARoute()
-        Dim m = Session.Find(Of frmDispManageRoutes)(Open("Dispatch", "Manage Routes"))
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
         Dim f = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
         Dim n = s.Boxes.Said.Count
@@ -181,7 +170,7 @@ Public Class FinanceJobs
     Public Sub SalesOrdersShowsAnOrderWithItsLines()
         EnterCustomer(933000, "Cole Homes")
         Dim ord = EnterOrder(933010, 933000, CInt(s3GBCode.cnstONORDER))
-        Dim m = Session.Find(Of frmSalesOrds)(Open("Finance", "Sales Orders"))
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
@@ -246,7 +235,7 @@ Public Class FinanceJobs
     Private Sub InvoicePurchaseOrder()
         Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmPOInv)(Open("Finance", "PO Invoicing"))
+        Dim f = Session.Find(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing"))
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
         Dim row = Enumerable.Range(0, f.gvPOs.RowCount).Single(Function(i) CStr(f.gvPOs.GetRowCellValue(i, "PO No")) = "1")
         Assert.Equal("10", CStr(f.gvPOs.GetRowCellValue(row, "UnInvQty")))
@@ -261,7 +250,7 @@ Public Class FinanceJobs
     ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
     ' password (wrong ones are refused); the ticked line is authorised, then the order (Authorised).
     Private Sub AuthorisePurchaseOrder()
-        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
         Dim f = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
         Dim po = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1")
@@ -304,7 +293,7 @@ Public Class FinanceJobs
 
     Private Sub NewPurchaseOrder()
         Dim n = s.Boxes.Said.Count
-        Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
         Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
         Assert.Equal("5,000.00", f.lblCreditLimit.Text)
@@ -347,7 +336,7 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
         Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
-        Dim m = Session.Find(Of frmDispAssignOrders)(Open("Dispatch", "Assign Orders to Routes"))
+        Dim m = Session.Find(Of frmDispAssignOrders)(s.OpenBehindGate("Dispatch", "Assign Orders to Routes"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNotAssigned.PerformClick())
         Dim f = Session.Find(Of frmViewUnAssignedOrds)(m.xtcAssignOrders.SelectedTabPage)
@@ -383,7 +372,7 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         EnterReport(936025, "PRE-DELNOTE")
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmDispNotes)(Open("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
         Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
         Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
         Dim order = route.Nodes.Cast(Of TreeNode)().Single()
@@ -405,7 +394,7 @@ Public Class FinanceJobs
         EnterCustomer(937000, "Glen Barns")
         Dim ord = EnterOrder(937010, 937000, CInt(s3GBCode.cnstPACKED))
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmBoxColl)(Open("Dispatch", "Factory Order Line Collation"))
+        Dim f = Session.Find(Of frmBoxColl)(s.OpenBehindGate("Dispatch", "Factory Order Line Collation"))
         s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
         Assert.Contains("Cabinets", Enumerable.Range(0, f.GridViewProdTypes.RowCount).Select(Function(i) CStr(f.GridViewProdTypes.GetRowCellValue(i, "Type Desc"))))
         s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxItems)
@@ -421,7 +410,7 @@ Public Class FinanceJobs
     Public Sub PurchasingScreensOpen()
         EnterPurchasing()
         AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(Open("Finance", "Purchasing"))
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
                     Dim n = s.Boxes.Said.Count
                     Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres}.Select(
                         Function(b)
@@ -431,7 +420,7 @@ Public Class FinanceJobs
                     Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres"}, opened)
                     Assert.Empty(s.Boxes.Said.Skip(n))
                 End Sub)
-        Assert.IsType(Of frmPOInv)(Open("Finance", "PO Invoicing").Controls(0))
+        Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
     End Sub
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
@@ -440,7 +429,7 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE, rADDBY, rADATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmDispSched)(Open("Dispatch", "Route Schedules"))
+        Dim f = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         f.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "South").Selected = True
         f.rbWeekly.Checked = True

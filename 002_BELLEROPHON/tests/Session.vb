@@ -31,6 +31,17 @@ Public MustInherit Class Session
         Return Main.xtcMain.SelectedTabPage
     End Function
 
+    ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
+    ' click makes it, and the link is clicked (the licence still hides both on screen).
+    Public Function OpenBehindGate(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        Dim g = Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(x) x.Caption = group)
+        Dim link = g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
+        Main.nbcMain.ActiveGroup = g
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Boxes.Run(Sub() onClicked.Invoke(Main.nbcMain, {link}))
+        Return Main.xtcMain.SelectedTabPage
+    End Function
+
     ' The first control of type T on a tab page, searched through its children.
     Public Shared Function Find(Of T As Control)(ByVal parent As Control) As T
         For Each c As Control In parent.Controls

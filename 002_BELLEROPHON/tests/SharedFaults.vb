@@ -20,15 +20,6 @@ Public Class SharedFaults
         Return cmd.Execute()
     End Function
 
-    ' Clicks the link of a navigation item as its link label does, in a group the trial hides.
-    Private Function OpenBehindGate(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim g = s.Main.nbcMain.Groups.Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Single(Function(l) l.Caption = item)
-        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
-        Return s.Main.xtcMain.SelectedTabPage
-    End Function
-
     ' A screen that throws from a user's click shows the program's error box, which the tests answer
     ' and keep: My CRM Alerts, clicked behind the gate in the Help Desk edition, whose database holds
     ' no CRM tables.
@@ -56,7 +47,7 @@ Public Class SharedFaults
         Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cESTJOBDATE, cLASTUPDDATE, cSTATUS, cREQTYPE, cPRIORITY, cDAYSTOCOMP) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             910002, 910002, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), 910001, 910011, 910012, 910012)
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmCustServSched)(OpenBehindGate("Customer Services", "Log Scheduler"))
+        Dim f = Session.Find(Of frmCustServSched)(s.OpenBehindGate("Customer Services", "Log Scheduler"))
         Dim firstBox = f.CustServSched.Controls.Find("b1", True).Single().Text
         Assert.Contains("1 Job(s)", firstBox)
         Assert.Contains("910002(1)", firstBox)
@@ -73,7 +64,7 @@ Public Class SharedFaults
             Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 5000, 50000, "False")
             Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 910005, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
             Dim n = s.Boxes.Said.Count
-            Dim page = OpenBehindGate("Finance", "Purchasing")
+            Dim page = s.OpenBehindGate("Finance", "Purchasing")
             Assert.Equal("Purchasing", page.Text)
             Assert.IsType(Of myPurchasingMenu)(page.Controls(0))
             Assert.Empty(s.Boxes.Said.Skip(n))
@@ -87,7 +78,7 @@ Public Class SharedFaults
     <Fact>
     Public Sub CapacityForecastOpens()
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmCapacityForecastTabs)(OpenBehindGate("Manufacturing", "Capacity Forecast"))
+        Dim f = Session.Find(Of frmCapacityForecastTabs)(s.OpenBehindGate("Manufacturing", "Capacity Forecast"))
         Assert.Equal("Capacity Forecast", s.Main.xtcMain.SelectedTabPage.Text)
         Assert.Equal(4, CInt(f.WeeksSpin.Text))
         Assert.Empty(s.Boxes.Said.Skip(n))
@@ -97,7 +88,7 @@ Public Class SharedFaults
     <Fact>
     Public Sub StockValuationsOpens()
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmStockVals)(OpenBehindGate("Stock & M.R.P", "Stock Valuations"))
+        Dim f = Session.Find(Of frmStockVals)(s.OpenBehindGate("Stock & M.R.P", "Stock Valuations"))
         Assert.Equal("Stock Valuations", s.Main.xtcMain.SelectedTabPage.Text)
         Assert.NotEmpty(f.rgValMethod.Properties.Items)
         Assert.Empty(s.Boxes.Said.Skip(n))
@@ -107,7 +98,7 @@ Public Class SharedFaults
     <Fact>
     Public Sub POInvoicingOpensOnTheLastWeek()
         Dim n = s.Boxes.Said.Count
-        Dim f = Session.Find(Of frmPOInv)(OpenBehindGate("Finance", "PO Invoicing"))
+        Dim f = Session.Find(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing"))
         Assert.Equal(Today.AddDays(-7), f.dtpFrom.DateTime.Date)
         Assert.Equal(Today, f.dtpTo.DateTime.Date)
         Assert.Empty(s.Boxes.Said.Skip(n))
@@ -121,7 +112,7 @@ Public Class SharedFaults
         For Each r In {({"910008", "910006", "S2", "Rip"}), ({"910009", "910007", "E1", "Edge"}), ({"910010", "910006", "S1", "Cross cut"})}
             Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), r(1), r(2), r(3), 1)
         Next
-        Dim f = Session.Find(Of frmRoutes)(OpenBehindGate("Stock & M.R.P", "Routes New"))
+        Dim f = Session.Find(Of frmRoutes)(s.OpenBehindGate("Stock & M.R.P", "Routes New"))
         Assert.Equal({"E1", "S1", "S2"}, Enumerable.Range(0, f.GvRoutes.RowCount).Select(Function(i) CStr(f.GvRoutes.GetRowCellValue(i, "Code"))))
     End Sub
 End Class

@@ -30,12 +30,7 @@ Public Class StockJobs
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
             p.Dispose()
         Next
-        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
-        s.Main.nbcMain.ActiveGroup = g
-        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
-        Return s.Main.xtcMain.SelectedTabPage
+        Return s.OpenBehindGate(group, item)
     End Function
 
     ' Brings a control to the front as a user does: each tab page that holds it is selected.

@@ -19,14 +19,6 @@ Public Class StoredProcedures
         Return cmd.Execute()
     End Function
 
-    ' Clicks a navigation item of a group that the trial's licence hides, as Session.Open clicks a shown one.
-    Private Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim link = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(g) g.Caption = group).ItemLinks.Single(Function(l) l.Caption = item)
-        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
-        Return s.Main.xtcMain.SelectedTabPage
-    End Function
-
     ' A cabinet (910100) of two made-in sides (910101, 500 x 400, cut from a 2000 x 1000 board 910103
     ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (910102, 4 or 6 by
     ' range); each part has its own bill-of-materials line, as the stock screens write them.
@@ -55,7 +47,7 @@ Public Class StoredProcedures
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
         Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
-        Dim f = Session.Find(Of frmStockTake)(Open("Stock & M.R.P", "Stock Take"))
+        Dim f = Session.Find(Of frmStockTake)(s.OpenBehindGate("Stock & M.R.P", "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         f.tbName.Text = "Year end"
         f.cbTakeType.SelectedItem = "Stock"
@@ -101,7 +93,7 @@ Public Class StoredProcedures
         Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             920002, 5001, "HG-35", "Soft close hinge", 10, 4, "7001", s.Main.UserId, Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
-        Dim f = Session.Find(Of frmGoodsIn)(Open("Goods In", "Delivery Notes"))
+        Dim f = Session.Find(Of frmGoodsIn)(s.OpenBehindGate("Goods In", "Delivery Notes"))
         f.tbGRNID.Text = "920004"
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -135,7 +127,7 @@ Public Class StoredProcedures
     <Fact>
     Public Sub MachineManagementCalculatesDailyPartsFromTheAverageParts()
         Cabinet()
-        Dim f = Session.Find(Of frmMachineManagement)(Open("Manufacturing", "Machine Management"))
+        Dim f = Session.Find(Of frmMachineManagement)(s.OpenBehindGate("Manufacturing", "Machine Management"))
         f.TxtCapacity.Text = "10"
         s.Boxes.Run(Sub() f.BtnCalculate.PerformClick())
         Assert.Equal("3", f.TxtPPU.Text)
