@@ -119,6 +119,44 @@ Public Class HelpdeskJobs
         Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
     End Sub
 
+    ' Show Reports (hidden by the trial; opened behind the gate by its link): a report the user
+    ' loaded into the report store and gave to a report group of theirs, run from Group Reports
+    ' with the date pickers and a customer type, then exported from the viewer to a file.
+    <Fact>
+    Public Sub ShowReportsRunsAndExportsAGroupReport()
+        Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rSYSTEM, iRUNCOUNT, rREPORT) VALUES (?, ?, 'False', 0, decode('00', 'hex'))", 900401, "Jobs by type")
+        Sql("INSERT INTO agREPORTSTOREGROUPS (SYSREPORTSTOREGROUPS, vGROUPNAME) VALUES (?, ?)", 900402, "Help Desk")
+        Sql("INSERT INTO agREPORTSTOREREPORTS (SYSREPORTSTOREREPORTS, iREPSTOREID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900403, 900401, 900402)
+        Sql("INSERT INTO agREPORTSTOREUSERS (SYSREPORTSTOREUSERS, iUSERID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900404, s.Main.UserId, 900402)
+        Dim link = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(g) g.Caption = "Reporting").ItemLinks.
+            Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = "Show Reports")
+        Dim n = s.Boxes.Said.Count
+        Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
+        Dim f = Session.Find(Of frmShowReports)(s.Main.xtcMain.SelectedTabPage)
+        f.xtcReports.SelectedTabPage = f.XtraTabPage2
+        f.XtraTabControl1.SelectedTabPage = f.xtpGroupReps
+        f.gvGroupReports.FocusedRowHandle = 0
+        Assert.Equal("Jobs by type", CStr(f.gvGroupReports.GetRowCellValue(0, "Report Name")))
+        f.chkbUsePickers.Checked = True
+        f.dtpFrom.DateTime = #3/1/2024#
+        f.cboxCustType.Text = "TRADE"
+        s.Boxes.Run(Sub() f.btnRunReport.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Jobs by type", f.xtcReports.SelectedTabPage.Text)
+        Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.xtcReports.SelectedTabPage)
+        Assert.Equal({"@START=03/01/2024", "@TYPE=TRADE"}, viewer.ParameterFieldInfo.Cast(Of CrystalDecisions.Shared.ParameterField)().
+            Where(Function(p) p.Name <> "@END").Select(Function(p) p.Name & "=" & CStr(p.CurrentValues(0).Value)))
+        Assert.Equal("1", CStr(Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", 900401).Fields("iRUNCOUNT").Value))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Jobs by type " & Guid.NewGuid().ToString("N") & ".pdf")
+        DirectCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
+        Try
+            Assert.Contains("(Parameter @TYPE = TRADE) Tj", IO.File.ReadAllText(file))
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
     ' listed; with no mail server set up the program says the emails could not be sent.
     <Fact>
