@@ -42,10 +42,9 @@ Public Class LoginTests
         Assert.Contains(db.CreationSaid.Said, Function(s) s.Contains("created successfully"))
         ' the user logs in again on the same form
         Dim login = db.Login
-        Dim before = Application.OpenForms.OfType(Of frmBellerophon)().ToList()   ' windows other tests' sessions left
         Dim boxes As New MessageBoxes()
         boxes.Run(Sub() login.button1.PerformClick())
-        Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f))
+        Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible)
         Assert.NotNull(main)
         Assert.False(login.Visible)
         Assert.True(main.nbcMain.Groups.Count > 0)
@@ -56,12 +55,11 @@ Public Class LoginTests
     <Fact>
     Public Sub WrongPasswordIsRefused()
         Dim login = OpenLogin(db.Name, FirstUser, "not the password")
-        Dim before = Application.OpenForms.OfType(Of frmBellerophon)().ToList()
         Dim boxes As New MessageBoxes()
         boxes.Run(Sub() login.button1.PerformClick())
         Assert.Contains(boxes.Said, Function(s) s.StartsWith("Error in Login"))
         Assert.True(login.Visible)
-        Assert.DoesNotContain(Application.OpenForms.OfType(Of frmBellerophon)(), Function(f) f.Visible AndAlso Not before.Contains(f))
+        Assert.DoesNotContain(Application.OpenForms.OfType(Of frmBellerophon)(), Function(f) f.Visible)
         login.Close()
     End Sub
 End Class

@@ -63,8 +63,6 @@ Public MustInherit Class Session
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Boxes.Run(Sub() Main.Close())
-        ' a window a job left unable to close goes too, so that its timers and boxes stay out of later sessions
-        If Not Main.IsDisposed Then Main.Dispose()
     End Sub
 End Class
 
