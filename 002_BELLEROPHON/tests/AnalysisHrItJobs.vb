@@ -15,6 +15,14 @@ Public MustInherit Class AnalysisHrItSteps
         Me.out = out
     End Sub
 
+    Protected Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
     ' Runs a step as s.Boxes.Run does, also answering the program's error box (frmMsgBoxBigNew)
     ' and keeping what it said.
     Protected Sub Run(ByVal stepToRun As Action)
@@ -79,37 +87,37 @@ Public MustInherit Class AnalysisHrItSteps
     Private ReadOnly added As New List(Of String())
 
     Protected Sub AddDepartment(ByVal id As Integer, ByVal name As String)
-        s.Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
+        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
         added.Add({"s3STAFFDEPARTMENTS", id.ToString()})
     End Sub
 
     Protected Sub AddCustomer(ByVal id As Integer, ByVal no As Integer, ByVal name As String)
-        s.Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", id, no, name, "")
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", id, no, name, "")
         added.Add({"s3CUSTOMER", id.ToString()})
     End Sub
 
     Protected Sub Insert(ByVal table As String, ByVal columns As String, ParamArray values() As Object)
-        s.Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
+        Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
         added.Add({table, values(0).ToString()})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each a In added
-            s.Sql("DELETE FROM " & a(0) & " WHERE SYSID = ?", a(1))
+            Sql("DELETE FROM " & a(0) & " WHERE SYSID = ?", a(1))
         Next
     End Sub
 
     ' A member of staff as Staff/Users saves one, in a department, with a user of the same id when
     ' asked (the jobs alert the user a job is given to).
     Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
-        If user Then s.Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
-        s.Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             id, If(user, CObj(id), DBNull.Value), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
     End Sub
 
     ' A Customer Services call as the Log saves it.
     Protected Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
-        s.Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
+        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
             "VALUES (?, ?, ?, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, ?, ?, 1)",
             id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
     End Sub
@@ -117,11 +125,11 @@ Public MustInherit Class AnalysisHrItSteps
     ' Twelve monthly periods of this year and of last year, as the period set-up writes them into
     ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it).
     Protected Sub AddPeriods(ByVal table As String, ByVal firstId As Integer)
-        If CInt(s.Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
+        If CInt(Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
         For Each y In {Today.Year - 1, Today.Year}
             For m = 1 To 12
                 Dim start = New Date(y, m, 1)
-                s.Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
+                Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
                     firstId + (y - Today.Year + 1) * 12 + m, y.ToString(), m, start.ToString("MM/dd/yyyy H:mm"), start.AddMonths(1).AddMinutes(-1).ToString("MM/dd/yyyy H:mm"))
             Next
         Next
@@ -187,8 +195,8 @@ Public Class AnalysisHrItJobs
     ' entered and the job is listed; a call with no customer is refused.
     <Fact>
     Public Sub LogLogsACall()
-        s.Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
-        s.Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
+        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
         AddCustomer(921003, 501, "Bloggs Kitchens")
         AddStaff(921004, "Carol", "Service", 1, True, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
@@ -203,7 +211,7 @@ Public Class AnalysisHrItJobs
         f.txtNotes.Text = "Door hinge broken"
         Dim said = Says(Sub() f.btnSave.PerformClick())
         Assert.Equal("The Job has been Saved.", said.First())
-        Dim rs = s.Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
+        Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
         Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
     End Sub
@@ -214,9 +222,9 @@ Public Class AnalysisHrItJobs
     Public Sub ITHelpDeskLogsAJob()
         AddDepartment(920001, "I.T.")
         AddStaff(920002, "Ian", "Tech", 920001, False, True)
-        s.Sql("INSERT INTO s3ITHELPDESKSYSTEMTYPE (SYSID, hSYSTEMTYPE) VALUES (?, ?)", 920003, "LAPTOP")
-        s.Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
-        s.Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
+        Sql("INSERT INTO s3ITHELPDESKSYSTEMTYPE (SYSID, hSYSTEMTYPE) VALUES (?, ?)", 920003, "LAPTOP")
+        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
+        Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
         Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
         Run(Sub() f.btnNew.PerformClick())
         Assert.Equal({"There is a blank box on the form. Please check and re-enter"}, Says(Sub() f.btnSave.PerformClick()))
@@ -233,7 +241,7 @@ Public Class AnalysisHrItJobs
         f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REINSTALL"), True)
         f.txtNotes.Text = "Will not boot"
         Dim said = Says(Sub() f.btnSave.PerformClick())
-        Dim rs = s.Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
+        Dim rs = Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
         Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
         Assert.Equal("Job No " & CStr(rs.Fields(0).Value) & " was Saved.", said(1))
         Assert.Equal({"LAPTOP", "PAYROLL", "FAULT", "HIGH", "OPEN", "Will not boot", "920002", "REINSTALL"}, Enumerable.Range(1, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -288,7 +296,7 @@ Public Class AnalysisHrItJobs
         AddStaff(940002, "Tina", "Support", 940001, False, True)
         Dim due = New Date(Today.Year, Today.Month, 1).ToString("MM/dd/yyyy")
         For Each j In {({"940003", "OPEN"}), ({"940004", "COMPLETED"})}
-            s.Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
+            Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
                 "VALUES (?, '09:00', ?, 1, 1, ?, 1, 1, 940002, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = ?), 1, 1, ?, '09:00')", j(0), due, due, j(1), due)
         Next
         Dim f = Session.Find(Of frmITmanage)(OpenFresh("I.T.", "HelpDesk Management", "I.T. HelpDesk Management"))
@@ -301,10 +309,10 @@ Public Class AnalysisHrItJobs
     ' system and the priority.
     <Fact>
     Public Sub HelpDeskSchedulerShowsTodaysJobs()
-        s.Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 922001, "STOCK")
+        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 922001, "STOCK")
         Dim due = Today.ToString("MM/dd/yyyy")
         ' as HelpDesk saves a job: the priority's id in hPRIORITY and hDAYSTOCOMP
-        s.Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
+        Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
             "VALUES (?, '09:00', ?, 1, 922001, 1, ?, 2, 2, 1, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = 'OPEN'), 1, 1, ?, '09:00')", 922002, due, due, due)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(Says(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
@@ -341,8 +349,8 @@ Public Class AnalysisHrItJobs
     ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
     <Fact>
     Public Sub AnalysisRelationshipsListsTheDivisions()
-        s.Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960001, "R", "RETAIL")
-        s.Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960002, "C", "COMMERCIAL")
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960001, "R", "RETAIL")
+        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960002, "C", "COMMERCIAL")
         Dim f = Session.Find(Of frmRelate)(OpenFresh("Analysis", "Analysis Relationships", "Analysis Relationships"))
         Dim divisions = f.dgvDiv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("DIVISION").Value)).ToList()
         Assert.Contains("RETAIL", divisions)
@@ -366,8 +374,8 @@ Public Class AnalysisHrItJobs
     Public Sub PerformanceTargetsSavesAnIndividualsTarget()
         AddPeriods("s3ACCOUNTPERIODS", 970000)
         ' a member of staff who is a user, in a division, as Staff/Users saves them
-        s.Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", 970100, "SID", "", "True", 1)
-        s.Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, DIVISION, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", 970100, "SID", "", "True", 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, DIVISION, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             970101, 970100, "SID", "Sid", "Seller", 1, "RETAIL", "True", "True", "False", "")
         Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
         Assert.Equal(Today.Year.ToString(), f.cbFinYear.Text)
@@ -383,7 +391,7 @@ Public Class AnalysisHrItJobs
         Run(Sub() f.cbType.Text = "Individual")
         Run(Sub() f.cbSub.Text = "Sid Seller")
         Assert.Empty(Says(Sub() f.SimpleButton2.PerformClick()))
-        Dim rs = s.Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
+        Dim rs = Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
         Dim rows As New List(Of String)
         Do While Not rs.EOF
             rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(k) CStr(rs.Fields(k).Value))))

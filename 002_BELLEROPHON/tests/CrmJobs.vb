@@ -10,15 +10,23 @@ Public Class CrmJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        s.Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?), (?, ?, ?)", 1, "EU", "End User", 2, "TR", "Trade")
-        s.Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME) VALUES (?, ?)", 1, "Shop")
-        s.Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 1, "30D", "30 days")
-        s.Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 1, "AB")
-        s.Sql("INSERT INTO s3ORDERTYPELEVEL2 (SYSID, lDESC) VALUES (?, ?)", 1, "Kitchens")
-        s.Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 1, "Account Manager", "Customer")
-        s.Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours) VALUES (?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?), (?, ?, ?)", 1, "EU", "End User", 2, "TR", "Trade")
+        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME) VALUES (?, ?)", 1, "Shop")
+        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 1, "30D", "30 days")
+        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 1, "AB")
+        Sql("INSERT INTO s3ORDERTYPELEVEL2 (SYSID, lDESC) VALUES (?, ?)", 1, "Kitchens")
+        Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 1, "Account Manager", "Customer")
+        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours) VALUES (?, ?, ?, ?, ?, ?)",
             1, "Call back", "Customer", False, "3", 24)
     End Sub
+
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
 
     ' Opens a combo's list as a user does (some lists are filled then).
     Private Shared Sub DropDown(ByVal c As ComboBox)
@@ -53,10 +61,10 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         Dim f = NewCustomer("Acme Ltd", "End User")
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))
-        Dim rs = s.Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
+        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
         Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
-        Assert.Equal("UK", CStr(s.Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
-        Assert.Equal(2, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
+        Assert.Equal("UK", CStr(Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
+        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
         f.txtFind.Text = "Acme"
         s.Boxes.Run(Sub() f.btnFind.PerformClick())
         Assert.Equal("Acme Ltd", f.lviewCustNames.Items.Cast(Of ListViewItem)().Single().SubItems(2).Text)
@@ -69,7 +77,7 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         NewCustomer("Second Co", "Trade", "ACC1")
         Assert.Equal({"The Account No you have entered already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-        Assert.Equal(0, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
+        Assert.Equal(0, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
     End Sub
 
     ' The discounts page is shut for End User customers and open for the others.
@@ -87,7 +95,7 @@ Public Class CrmJobs
         f.cboxOrdType.SelectedIndex = 0
         s.Boxes.Run(Sub() f.btnAddDisc.PerformClick())
         Assert.Equal(1, f.lviewDiscounts.Items.Count)
-        Assert.Equal(10.0, CDbl(s.Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
+        Assert.Equal(10.0, CDbl(Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
     End Sub
 
     <Fact>
@@ -110,7 +118,7 @@ Public Class CrmJobs
     <Fact>
     Public Sub AssignTaskWritesTheTaskAndItsAlert()
         Dim f = NewCustomer("Task Co", "Trade")
-        s.Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9001, CInt(f.lblSYSID.Text), 1, 1, 1)
+        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9001, CInt(f.lblSYSID.Text), 1, 1, 1)
         s.Boxes.Run(Sub() f.btnNext.PerformClick())
         s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
         Assert.EndsWith("Do you want to assign the task to the customer role ACCOUNT MANAGER?", s.Boxes.Said.Last())
@@ -123,7 +131,7 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() a.Button2.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("You have assigned the task CALL BACK to SYSTEM ADMINISTRATOR for customer TASK CO", a.TextEdit2.Text)
-        Assert.Equal("Open", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
+        Assert.Equal("Open", Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
 
         f.tcCustomers.SelectedTab = f.tpCustDetails
         s.Boxes.Run(Sub() f.btnCalender.PerformClick())
@@ -141,7 +149,7 @@ Public Class CrmJobs
         Assert.Equal({"You need to add some roles first."}, s.Boxes.Said.Skip(n))
         Dim pages = Function() f.tcCustomers.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToList()
         Assert.DoesNotContain("Assign Task", pages())
-        s.Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9301, CInt(f.lblSYSID.Text), 1, 1, 1)
+        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9301, CInt(f.lblSYSID.Text), 1, 1, 1)
         s.Boxes.Run(Sub() f.btnNext.PerformClick())
         s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
         Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
@@ -154,9 +162,9 @@ Public Class CrmJobs
     <Fact>
     Public Sub ViewTasksListsAndClosesTheCustomersTask()
         Dim f = NewCustomer("Done Co", "Trade")
-        s.Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?)",
+        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?)",
             9101, 1, 1, CInt(f.lblSYSID.Text), 1, "Open")
-        s.Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
+        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
             9102, 9101, 1, "Call back", "Open", 0)
         s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
         Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
@@ -166,8 +174,8 @@ Public Class CrmJobs
         Assert.Equal("Call back", v.txtTaskName.Text)
         s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
         Assert.Equal("There are no tasks linked to this task.", s.Boxes.Said.Last())
-        Assert.Equal("Closed", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", 9101).Fields("sStatus").Value)
-        Assert.Equal("Closed", s.Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", 9101).Fields("Status").Value)
+        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", 9101).Fields("sStatus").Value)
+        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", 9101).Fields("Status").Value)
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
@@ -176,10 +184,10 @@ Public Class CrmJobs
     <Fact>
     Public Sub MyCrmAlertsListsTheUsersOpenTasks()
         Dim f = NewCustomer("Alert Co", "Trade")
-        Dim staff = CInt(s.Sql("SELECT SYSID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("SYSID").Value)
-        s.Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus, sNotes) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?, ?)",
+        Dim staff = CInt(Sql("SELECT SYSID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("SYSID").Value)
+        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus, sNotes) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?, ?)",
             9201, 1, staff, CInt(f.lblSYSID.Text), staff, "Open", "Ask about the order")
-        s.Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
+        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
             9202, 9201, staff, "Call back", "Open", 0)
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
             p.Dispose()

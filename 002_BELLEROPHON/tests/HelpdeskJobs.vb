@@ -10,6 +10,14 @@ Public Class HelpdeskJobs
         Me.s = s
     End Sub
 
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
     Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
@@ -43,14 +51,14 @@ Public Class HelpdeskJobs
         Dim f = Session.Find(Of frmCustom)(OpenFresh("User Options", "My Customisation"))
         Assert.Equal("No default set.", f.txtDefLBLPrint.Text)
         f.cboxSysMainCol.SelectedItem = "Black"
-        Assert.Equal("Black", CStr(s.Sql("SELECT SKINNAME FROM s3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields("SKINNAME").Value))
+        Assert.Equal("Black", CStr(Sql("SELECT SKINNAME FROM s3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields("SKINNAME").Value))
         Assert.Equal("SkinNav:Black", s.Main.nbcMain.PaintStyleName)
     End Sub
 
     ' My System Alerts lists the unread messages the system sent the user.
     <Fact>
     Public Sub MySystemAlertsListsTheSystemsMessages()
-        s.Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False")
         Dim f = Session.Find(Of frmSysAlerts)(OpenFresh("User Options", "My System Alerts"))
         Assert.Equal(1, f.GridViewAlerts.RowCount)
@@ -61,7 +69,7 @@ Public Class HelpdeskJobs
     ' My User Interaction lists another user's message; clicking it shows it and marks it read.
     <Fact>
     Public Sub MyUserInteractionShowsAMessageAndMarksItRead()
-        s.Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900002, s.Main.UserId, s.Main.UserId, "Lunch at one?", Today.ToString("MM/dd/yyyy"), "01/01/1900 11:00:00", "False")
         ' (the program keeps this tab for the session: once closed it does not open again)
         Dim f = Session.Find(Of frmUserInteraction)(s.Open("User Options", "My User Interaction"))
@@ -70,13 +78,13 @@ Public Class HelpdeskJobs
         Assert.Equal("System Administrator", CStr(f.grdMessages.Rows(0).Cells("From").Value))
         s.Boxes.Run(Sub() Invoke(f.grdMessages, "OnCellClick", New DataGridViewCellEventArgs(0, 0)))
         Assert.Equal("Lunch at one?", f.txtMessage.Text)
-        Assert.True(CBool(s.Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
+        Assert.True(CBool(Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
     End Sub
 
     ' The Report Creation Tool offers the fields of agREPORTFIELDS to its formulas and totals.
     <Fact>
     Public Sub ReportCreationToolOffersTheReportFields()
-        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sFRFIELD, sTABLE) VALUES (?, ?, ?)", 900003, "Job No", "agHELPDESKJOBS")
+        Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sFRFIELD, sTABLE) VALUES (?, ?, ?)", 900003, "Job No", "agHELPDESKJOBS")
         Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
         Dim fields = DirectCast(f.lookupFormulaField.Properties.DataSource, DataTable)
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
@@ -107,7 +115,7 @@ Public Class HelpdeskJobs
         Assert.Equal("Report Saved Successfully", s.Boxes.Said.Last())
         Assert.DoesNotContain("There was an error saving the query to the database", s.Boxes.Said.Skip(n))
         Assert.Equal("Open jobs", f.lblReportName.Text)
-        Dim rs = s.Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Dim rs = Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
         Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
     End Sub
 
@@ -116,10 +124,10 @@ Public Class HelpdeskJobs
     ' with the date pickers and a customer type, then exported from the viewer to a file.
     <Fact>
     Public Sub ShowReportsRunsAndExportsAGroupReport()
-        s.Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rSYSTEM, iRUNCOUNT, rREPORT) VALUES (?, ?, 'False', 0, decode('00', 'hex'))", 900401, "Jobs by type")
-        s.Sql("INSERT INTO agREPORTSTOREGROUPS (SYSREPORTSTOREGROUPS, vGROUPNAME) VALUES (?, ?)", 900402, "Help Desk")
-        s.Sql("INSERT INTO agREPORTSTOREREPORTS (SYSREPORTSTOREREPORTS, iREPSTOREID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900403, 900401, 900402)
-        s.Sql("INSERT INTO agREPORTSTOREUSERS (SYSREPORTSTOREUSERS, iUSERID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900404, s.Main.UserId, 900402)
+        Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rSYSTEM, iRUNCOUNT, rREPORT) VALUES (?, ?, 'False', 0, decode('00', 'hex'))", 900401, "Jobs by type")
+        Sql("INSERT INTO agREPORTSTOREGROUPS (SYSREPORTSTOREGROUPS, vGROUPNAME) VALUES (?, ?)", 900402, "Help Desk")
+        Sql("INSERT INTO agREPORTSTOREREPORTS (SYSREPORTSTOREREPORTS, iREPSTOREID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900403, 900401, 900402)
+        Sql("INSERT INTO agREPORTSTOREUSERS (SYSREPORTSTOREUSERS, iUSERID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900404, s.Main.UserId, 900402)
         Dim link = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(g) g.Caption = "Reporting").ItemLinks.
             Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = "Show Reports")
         Dim n = s.Boxes.Said.Count
@@ -139,7 +147,7 @@ Public Class HelpdeskJobs
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.xtcReports.SelectedTabPage)
         Assert.Equal({"@START=03/01/2024", "@TYPE=TRADE"}, viewer.ParameterFieldInfo.Cast(Of CrystalDecisions.Shared.ParameterField)().
             Where(Function(p) p.Name <> "@END").Select(Function(p) p.Name & "=" & CStr(p.CurrentValues(0).Value)))
-        Assert.Equal("1", CStr(s.Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", 900401).Fields("iRUNCOUNT").Value))
+        Assert.Equal("1", CStr(Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", 900401).Fields("iRUNCOUNT").Value))
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Jobs by type " & Guid.NewGuid().ToString("N") & ".pdf")
         DirectCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
         Try
@@ -168,7 +176,7 @@ Public Class HelpdeskJobs
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
         Assert.All(s.Boxes.Said.Skip(n), Sub(m) Assert.StartsWith("Error sending", m))
-        Dim rs = s.Sql("SELECT j.sDESC, j.sNOTES, j.iASSIGNEDTO, p.sPRIORITY, t.sSTATUS FROM agHELPDESKJOBS j JOIN agHELPDESKPRIORITY p ON p.SYSHELPDESKPRIORITY = j.iPRIORITY JOIN agHELPDESKSTATUS t ON t.SYSHELPDESKSTATUS = j.iSTATUS")
+        Dim rs = Sql("SELECT j.sDESC, j.sNOTES, j.iASSIGNEDTO, p.sPRIORITY, t.sSTATUS FROM agHELPDESKJOBS j JOIN agHELPDESKPRIORITY p ON p.SYSHELPDESKPRIORITY = j.iPRIORITY JOIN agHELPDESKSTATUS t ON t.SYSHELPDESKSTATUS = j.iSTATUS")
         Assert.Equal({"Printer jammed", "Paper stuck in tray 2", "1", "HIGH", "OPEN"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, jobs.gridviewJobs.RowCount)
         Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
@@ -176,11 +184,11 @@ Public Class HelpdeskJobs
 
     ' A customer as Customers' own Save New writes it: every text box saved, blank ones as ''.
     Private Sub AddCustomer(ByVal sysId As Integer, ByVal no As Integer, ByVal name As String, ByVal address As String)
-        s.Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             sysId, no, name, "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
         Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
                     "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
-        s.Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
+        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
             {CObj(sysId + 1), sysId, address, "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
     End Sub
 
@@ -199,9 +207,9 @@ Public Class HelpdeskJobs
         Dim jobs = Session.Find(Of frmCustServJobs)(page)
         AddCustomer(900101, 77, "Bolt Ltd", "2 Mill Rd")
         ' a second user of the department, as Maintenance's Add User writes it
-        Dim dept = CStr(s.Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iUSERID = ?", s.Main.UserId).Fields("iDEPTID").Value)
-        s.Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900110, "BB", "Bob", "Brown")
-        s.Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iUSERID = ?", s.Main.UserId).Fields("iDEPTID").Value)
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900110, "BB", "Bob", "Brown")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900111, "Bob", "Brown", dept, 0, "BB", 900110, "False")
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
@@ -218,7 +226,7 @@ Public Class HelpdeskJobs
         jobs.comboboxAssigned.SelectedItem = "System Administrator"
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
-        Dim saved = Function(column As String) s.Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
+        Dim saved = Function(column As String) Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
         Assert.Equal({"Customer", "77"}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
 
         ' later, from Help Desk opened again: assign it to Bob and mark it being actioned
@@ -237,7 +245,7 @@ Public Class HelpdeskJobs
         Assert.Equal({"Save Changes To Job?", "Error sending Confirmation email to Bolt Ltd.", "Bob Brown doesn't have an Email Address."}, s.Boxes.Said.Skip(n))
         Assert.Equal("New", cs.barbttnNew.Caption)
         Assert.Equal("900110", CStr(saved("iASSIGNEDTO")))
-        Assert.Equal("BEING ACTIONED", CStr(s.Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
+        Assert.Equal("BEING ACTIONED", CStr(Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
         Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
 
         ' close it
@@ -256,7 +264,7 @@ Public Class HelpdeskJobs
         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
         ' two jobs as Help Desk's Add writes them
         For Each j In {({"900201", "501", "URGENT", "Server down"}), ({"900202", "502", "LOW", "New mouse"})}
-            s.Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
                 "SELECT ?, ?, 1, 1, GETDATE() + 2, SYSHELPDESKPRIORITY, GETDATE(), '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = 'OPEN'), GETDATE(), '10:00:00', 'Staff', 'False', ? FROM agHELPDESKPRIORITY WHERE sPRIORITY = ?",
                 j(0), j(1), j(0), cs.myDeptID, j(3), j(2))
         Next
@@ -277,17 +285,17 @@ Public Class HelpdeskJobs
     <Fact>
     Public Sub HelpDeskManagementCountsEachUsersJobs()
         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
-        s.Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
-        s.Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
+        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900302, "Carl", "Cole", cs.myDeptID, 0, "CC", 900301, "False")
         Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
         For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
-            s.Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
+            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
                 "VALUES (?, ?, 900301, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Carl''s job')",
                 j(0), j(1), j(3), day(0), j(0), cs.myDeptID, j(2), day(0))
         Next
         ' (as Help Desk's Save Changes sets the close date of a completed job)
-        s.Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
+        Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
         Assert.Empty(s.Boxes.Said.Skip(n))
@@ -319,7 +327,7 @@ Public Class HelpdeskJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Acme Ltd", f.txtCustName.Text)
         Assert.Equal("1 High St", f.txtAdd1.Text)
-        Assert.Equal("Customer Records (" & CStr(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
+        Assert.Equal("Customer Records (" & CStr(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
     End Sub
 
     ' System Options opens as a tab with the trial's own items (the licence hides the others), and
@@ -372,7 +380,7 @@ Public Class HelpdeskJobs
     ' Toggle Show Help turns the help on and off for the user, kept in s3USER.
     <Fact>
     Public Sub ToggleShowHelpSavesTheUsersChoice()
-        Dim saved = Function() CBool(s.Sql("SELECT showhelp FROM s3USER WHERE SYSID = ?", s.Main.UserId).Fields("showhelp").Value)
+        Dim saved = Function() CBool(Sql("SELECT showhelp FROM s3USER WHERE SYSID = ?", s.Main.UserId).Fields("showhelp").Value)
         s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())
         Assert.True(s.Main.BarCheckItem1.Checked AndAlso s3GBCode.cnstShowHelp AndAlso saved())
         s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())

@@ -14,48 +14,56 @@ Public Class ManufacturingJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
+        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
             900201, "Cutting", "True", "Fewest jobs", 1000)
         For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
-            s.Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
+            Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
                 "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
         Next
         ' The machines make units of panels and doors (Machine Management's product and part types).
         For Each m In {900211, 900212}
-            s.Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
+            Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
             For Each t In {"2", "3"}
-                s.Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
+                Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
             Next
         Next
         ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three live
         ' orders of that unit as Sales Orders writes them: a normal one past its amend period, a
         ' service one on order, and a normal one batched onto the Beam Saw (its saw list rows, as
         ' batching writes them).
-        s.Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
-        s.Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900331, 900331, "BU600", "Base unit 600", "Base unit 600mm", 900321, "True")
         For Each o In {New Object() {900341, "1", "3", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
-            s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
                 o(0), 900301, 1, Today.ToString("MM/dd/yyyy"), 3, o(2), o(3), o(4))
-            s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
+            Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
                 o(0), o(0), 900311, Today.AddDays(14).ToString("MM/dd/yyyy"), Today.AddDays(14).ToString("MM/dd/yyyy"))
-            s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
-            s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
+            Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
         Next
         ' (A second batch, on the Panel Saw, is all cut.)
         For Each b In {New Object() {900351, 900212, 2, 3, 900361}, New Object() {900352, 900212, 2, 0, 900361}, New Object() {900353, 900211, 3, 3, 900362}}
-            s.Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
                 b(0), b(1), 900311, 900331, b(2), b(3), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, b(4), 1, "False")
         Next
         For Each b In {900361, 900362}
-            s.Sql("INSERT INTO s3ORDERBATCH (ORDERID, BATCHNO, QTY, CHECKIN) VALUES (?, ?, ?, ?)", 900343, b, 1, 0)
+            Sql("INSERT INTO s3ORDERBATCH (ORDERID, BATCHNO, QTY, CHECKIN) VALUES (?, ?, ?, ?)", 900343, b, 1, 0)
         Next
     End Sub
 
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
     Private Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
-        Dim rs = s.Sql(text, values)
+        Dim rs = Sql(text, values)
         Dim l As New List(Of String)
         While Not rs.EOF
             l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(i) Convert.ToString(rs.Fields(i).Value).Trim())))
@@ -238,7 +246,7 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged)
-        s.Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900311, 900331, 1, 900361, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
@@ -277,8 +285,8 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub MultiLabelsPrintsTheScannedPartsLabels()
         ' the unit in White, as Stock Records keeps it
-        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900371, 900331, 900311)
-        s.Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT) VALUES (?, ?, ?, ?)", 900372, 900331, 900371, 5)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900371, 900331, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT) VALUES (?, ?, ?, ?)", 900372, 900331, 900371, 5)
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)
                        f.tbItemCode.Text = text
@@ -342,8 +350,8 @@ Public Class ManufacturingJobs
     ' length); a length over 4.1 metres is refused.
     <Fact>
     Public Sub WorktopsKeepsTheOffcutsAdded()
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900322, "14", "Worktops")
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900332, 900332, "WT3000", "Worktop 3m", 900322, "False")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900322, "14", "Worktops")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900332, 900332, "WT3000", "Worktop 3m", 900322, "False")
         Dim f = Session.Find(Of frmWorktops1)(Open("Worktops"))
         s.Boxes.Run(Sub() f.TabControl1.SelectedTab = f.TabPage1)
         Dim add = Sub(length As String)
@@ -366,20 +374,20 @@ Public Class ManufacturingJobs
     Public Sub NewProcessListExplodesAnOrderIntoItsParts()
         ' A wall unit made of two panels (as Stock Records keeps them, the panel stocked in White),
         ' a range, and an overdue normal order of one wall unit in that range.
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900323, "2", "Panels")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900323, "2", "Panels")
         For Each p In {New Object() {900333, "PN500", "Panel 500", 900323}, New Object() {900334, "WU500", "Wall unit 500", 900321}}
-            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
         Next
-        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900333, 900333, 500, 300, 18, 1)
-        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900335, 900334, 900333, 2)
-        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900336, 900333, 900311)
-        s.Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900337, 900333, 900336, 0, 0, 0, 0, 0)
-        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900333, 900333, 500, 300, 18, 1)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900335, 900334, 900333, 2)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900336, 900333, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900337, 900333, 900336, 0, 0, 0, 0, 0)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900344, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-4", "False")
-        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900344, 900344, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
-        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900344, 900344, 1, 1)
-        s.Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900338, "Shaker", "SHK", "True")
-        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900344, 900344, 900334, 1, 900311, 900338)
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900344, 900344, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900344, 900344, 1, 1)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900338, "Shaker", "SHK", "True")
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900344, 900344, 900334, 1, 900311, 900338)
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900344")
@@ -398,11 +406,11 @@ Public Class ManufacturingJobs
     Public Sub NewProcessListSendsThePlannedColourToAMachine()
         ' A made-in door (as Stock Records keeps it), three of them to process for the batched
         ' order (as Explode writes them), and White planned in Monday's first slot of the Beam Saw.
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900423, "3", "Doors")
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, "DR500", "Door 500", 900423, "True")
-        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, 500, 700, 18, 1)
-        s.Sql("INSERT INTO s3ORDERBOM (COLORID, PARTID, QTY, ORDERID, RANGEID) VALUES (?, ?, ?, ?, ?)", 900311, 900433, 3, 900343, 0)
-        s.Sql("INSERT INTO s3CUTPLAN (SYSID, COLOUR, DAYOFWEEK, PARTCAP, PARTCAPPERC, SAWNO, SLOTNO) VALUES (?, ?, ?, ?, ?, ?, ?)", 900439, 900311, 1, 100, 100, 900212, 1)
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900423, "3", "Doors")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, "DR500", "Door 500", 900423, "True")
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, 500, 700, 18, 1)
+        Sql("INSERT INTO s3ORDERBOM (COLORID, PARTID, QTY, ORDERID, RANGEID) VALUES (?, ?, ?, ?, ?)", 900311, 900433, 3, 900343, 0)
+        Sql("INSERT INTO s3CUTPLAN (SYSID, COLOUR, DAYOFWEEK, PARTCAP, PARTCAPPERC, SAWNO, SLOTNO) VALUES (?, ?, ?, ?, ?, ?, ?)", 900439, 900311, 1, 100, 100, 900212, 1)
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)

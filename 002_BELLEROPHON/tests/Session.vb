@@ -31,15 +31,6 @@ Public MustInherit Class Session
         Return Main.xtcMain.SelectedTabPage
     End Function
 
-    ' Runs a statement on the session's database with its values as parameters (rows as a screen writes them).
-    Public Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
     ' click makes it, and the link is clicked (the licence still hides both on screen).
     Public Function OpenBehindGate(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
@@ -85,3 +76,7 @@ Public Class HelpdeskCollection
     Implements ICollectionFixture(Of HelpdeskSession)
 End Class
 
+<CollectionDefinition("CRM")>
+Public Class CrmCollection
+    Implements ICollectionFixture(Of CrmSession)
+End Class

@@ -12,8 +12,16 @@ Public Class StockJobs
         Me.s = s
     End Sub
 
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
     Private Function Scalar(ByVal text As String, ParamArray values() As Object) As String
-        Return CStr(s.Sql(text, values).Fields(0).Value)
+        Return CStr(Sql(text, values).Fields(0).Value)
     End Function
 
     ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
@@ -53,7 +61,7 @@ Public Class StockJobs
         Dim blank = {"sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE", "sCOUNTRY", "sPHONE", "sFAX", "sMOBILE", "sCONTACTTITLE",
                      "sCONTACTFORENAME", "sCONTACTSURNAME", "sCONTACTJOB", "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2TITLE", "sCONTACT2JOB",
                      "sWEBSITE", "sEMAIL", "sACCOUNTNUMBER"}
-        s.Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
+        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
             String.Join(", ", blank) & ") VALUES (?, ?, ?, ?, ?, ?, ?, '0', '0', 'False', 'True', 'False', 'False', 1" & String.Concat(blank.Select(Function(c) ", ''")) & ")",
             id, code, name, s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
     End Sub
@@ -61,13 +69,13 @@ Public Class StockJobs
     ' A published stock item with one range, as Stock Records writes it (its master and description
     ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
-        s.Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
-        s.Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
-        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
-        s.Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
-        s.Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
+        Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
+        Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
     End Sub
 
     ' A user's press of an editor's (first) button.
@@ -244,7 +252,7 @@ Public Class StockJobs
         Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
         Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
-        Dim rs = s.Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
+        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
         Dim moves As New List(Of String)
         While Not rs.EOF
             moves.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
@@ -260,7 +268,7 @@ Public Class StockJobs
         StockItemWithARange(7930000, "RAIL1", "Modern")
         For Each m In {New With {.Id = 7930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 7930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
             ' as logTransaction writes a move
-            s.Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
+            Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
                 m.Id, 7930000, 7930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
         Next
         Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
@@ -278,13 +286,13 @@ Public Class StockJobs
     <Fact>
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
         ' a made-in item in one colour, 5 of it at a location, as Stock Records and Book In/Out write them
-        s.Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 7950001, "YARD", 2, "B", "1")
-        s.Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 7950001, "YARD", 2, "B", "1")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
             7950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 7950003, 7950003, "PLINTH1", "Plinth")
-        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
-        s.Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
-        s.Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 7950003, 7950003, "PLINTH1", "Plinth")
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
+        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
         Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         Assert.Equal({"Please fill in required data"}, Saying(Sub() f.btList.PerformClick()))
@@ -341,8 +349,8 @@ Public Class StockJobs
     Public Sub SupplierStockImportAddsTheFilesItems()
         ' the supplier and range as Suppliers and Ranges write them, and a stock type
         Supplier(7970001, "IMP01", "Import Supplies")
-        s.Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
-        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
@@ -372,11 +380,11 @@ Public Class StockJobs
         StockItemWithARange(7980000, "HINGE9", "Standard")
         ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
         Supplier(7980010, "HGS", "Hinge Supplies")
-        s.Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
             7980011, 6001, 7980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        s.Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
             7980012, 6001, "HG-9", "Hinge 9", 7980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        s.Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
 
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
@@ -407,7 +415,7 @@ Public Class StockJobs
         Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
         Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
         Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
-        Dim levels = s.Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 7980000))
     End Sub
@@ -419,8 +427,8 @@ Public Class StockJobs
         StockItemWithARange(7990000, "PANEL9", "Panel")
         ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
         Supplier(7990010, "PNL", "Panel Supplies")
-        s.Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 7990011, 7990010, 7990002, 7990000)
-        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 7990011, 7990010, 7990002, 7990000)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
             7990012, 7990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 7990003)
         Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
         f.txtStockSearch.Text = "PANEL9"
@@ -431,7 +439,7 @@ Public Class StockJobs
                         Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
                     End Function
         Assert.Equal("Panel|0|Current level zero.", value())
-        s.Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
         Assert.Equal("Panel|40|", value())
         f.txtStockSearch.Text = "NOSUCH"
         Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
@@ -443,9 +451,9 @@ Public Class StockJobs
     Public Sub ExpectedDeliveriesShowTodaysOrders()
         Supplier(7985010, "EXP", "Expected Supplies")
         ' an ordered purchase order due today, as Purchasing leaves it
-        s.Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
             7985011, 6101, 7985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        s.Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
         Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
         Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
         Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
@@ -474,7 +482,7 @@ Public Class StockJobs
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
         ' a customer type as Divisions/Customer Types writes it
-        s.Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 7988001, "TRD", "Trade counter")
+        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 7988001, "TRD", "Trade counter")
         Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
@@ -522,7 +530,7 @@ Public Class StockJobs
         StockItemWithARange(7991000, "KNOB3", "Brass")
         Supplier(7991010, "KNB", "Knob Supplies")
         ' the supplier's code for the item, as the Stock Records supplier tab writes it
-        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
             7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & s.Main.UserId & ".csv")
         IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
@@ -539,7 +547,7 @@ Public Class StockJobs
         ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
         ' reads, ends the run with the program's "Problem with update", as it would on Windows)
         Assert.StartsWith("Problem with update", said.Last())
-        Dim r = s.Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE SYSID = ?", 7991011)
+        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE SYSID = ?", 7991011)
         Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
         Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE SYSID = ?", 7991003))
         IO.File.Delete(file)
@@ -550,7 +558,7 @@ Public Class StockJobs
     <Fact>
     Public Sub MrpOrdersWhatIsBelowItsMinimum()
         StockItemWithARange(7987000, "LEG4", "Chrome")
-        s.Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
+        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
         Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
         Dim said = Saying(Sub() f.Button1.PerformClick())
         Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)
@@ -564,7 +572,7 @@ Public Class StockJobs
     ' A default machine group, as Machine Management writes it, unless the session has one already.
     Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
         If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
-            s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
+            Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
         End If
     End Sub
 

@@ -11,34 +11,42 @@ Public Class StoredProcedures
         Me.s = s
     End Sub
 
+    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
     ' A cabinet (910100) of two made-in sides (910101, 500 x 400, cut from a 2000 x 1000 board 910103
     ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (910102, 4 or 6 by
     ' range); each part has its own bill-of-materials line, as the stock screens write them.
     Private Sub Cabinet()
-        If CInt(s.Sql("SELECT COUNT(*) AS N FROM s3BILLOFMATERIALS WHERE bSTOCKID = ?", 910100).Fields("N").Value) > 0 Then Return
+        If CInt(Sql("SELECT COUNT(*) AS N FROM s3BILLOFMATERIALS WHERE bSTOCKID = ?", 910100).Fields("N").Value) > 0 Then Return
         For Each d In {({910100, "CAB-1", "True"}), ({910101, "SIDE-1", "True"}), ({910102, "HINGE-1", "False"}), ({910103, "BOARD-OAK", "False"})}
-            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", d(0), d(0), d(1), d(1), d(2))
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", d(0), d(0), d(1), d(1), d(2))
         Next
         For Each b In {({910140, 910100, 910101, 2}), ({910141, 910100, 910102, 1}), ({910142, 910101, 910101, 1}), ({910143, 910102, 910102, 1})}
-            s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", b(0), b(1), b(2), b(3))
+            Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", b(0), b(1), b(2), b(3))
         Next
-        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, 910101, 500, 400, 18, 910110)
-        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, 910103, 2000, 1000, 18, 910110)
-        s.Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, 910103)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, 910101, 500, 400, 18, 910110)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, 910103, 2000, 1000, 18, 910110)
+        Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, 910103)
         For Each c In {({910170, 910103, 30}), ({910171, 910103, 50}), ({910172, 910102, 4}), ({910173, 910102, 6})}
-            s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
+            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
         Next
-        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, 910100)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, 910100)
     End Sub
 
     ' Stock Take lists what each location holds (EXEC s3GETSTOCKTAKE ?, ?), publishes it as a take and
     ' loads that take back by its name and date (EXEC s3RETURNSTOCKTAKE1 ?, ?).
     <Fact>
     Public Sub StockTakeListsPublishesAndLoadsATake()
-        s.Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 910001, "MAIN", 1, "A", "2")
-        s.Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
-        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
-        s.Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
+        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 910001, "MAIN", 1, "A", "2")
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
+        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
         Dim f = Session.Find(Of frmStockTake)(s.OpenBehindGate("Stock & M.R.P", "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         f.tbName.Text = "Year end"
@@ -58,7 +66,7 @@ Public Class StoredProcedures
         s.Boxes.Run(Sub() f.bPublish.PerformClick())
         Assert.Equal("Successfully published stock take", s.Boxes.Said.Last())
         Dim takeId = CInt(listed.Rows(0)(14))
-        Assert.Equal("Year end", CStr(s.Sql("SELECT sTAKENAME FROM s3STOCKTAKE WHERE SYSID = ?", takeId).Fields("sTAKENAME").Value))
+        Assert.Equal("Year end", CStr(Sql("SELECT sTAKENAME FROM s3STOCKTAKE WHERE SYSID = ?", takeId).Fields("sTAKENAME").Value))
 
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
@@ -75,16 +83,16 @@ Public Class StoredProcedures
         Assert.Equal(910002, CInt(row.Cells(10).Value))   ' colour
         Assert.Equal("M", CStr(row.Cells(11).Value))
         Assert.Equal(910003, CInt(row.Cells(12).Value))   ' stock item
-        Assert.Equal(CInt(s.Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
+        Assert.Equal(CInt(Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
     End Sub
 
     ' Goods In lists the lines of the orders a delivery note brings in (EXEC s3GETGRN ? on an ADODB command).
     <Fact>
     Public Sub GoodsInListsTheDeliveryNotesOrderLines()
-        s.Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME) VALUES (?, ?, ?)", 920001, 5001, 1)
-        s.Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME) VALUES (?, ?, ?)", 920001, 5001, 1)
+        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             920002, 5001, "HG-35", "Soft close hinge", 10, 4, "7001", s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        s.Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
+        Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
         Dim f = Session.Find(Of frmGoodsIn)(s.OpenBehindGate("Goods In", "Delivery Notes"))
         f.tbGRNID.Text = "920004"
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
@@ -104,7 +112,7 @@ Public Class StoredProcedures
         Dim f As New frmStockRecords With {.myDad = s.Main, .myMum = s.Main}
         Dim cost = Function(type As String) As Double
                        s.Boxes.Run(Sub() f.getCosting2("910100", type))
-                       Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
+                       Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
                        Assert.Equal(type, CStr(r.Fields("sCOSTTYPE").Value))
                        Return CDbl(r.Fields("sCOST").Value)
                    End Function
