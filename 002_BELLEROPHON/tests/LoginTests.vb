@@ -42,9 +42,10 @@ Public Class LoginTests
         Assert.Contains(db.CreationSaid.Said, Function(s) s.Contains("created successfully"))
         ' the user logs in again on the same form
         Dim login = db.Login
+        Dim before = Application.OpenForms.OfType(Of frmBellerophon)().ToList()   ' windows other tests' sessions left
         Dim boxes As New MessageBoxes()
         boxes.Run(Sub() login.button1.PerformClick())
-        Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible)
+        Dim main = Application.OpenForms.OfType(Of frmBellerophon)().SingleOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f))
         Assert.NotNull(main)
         Assert.False(login.Visible)
         Assert.True(main.nbcMain.Groups.Count > 0)
@@ -55,11 +56,12 @@ Public Class LoginTests
     <Fact>
     Public Sub WrongPasswordIsRefused()
         Dim login = OpenLogin(db.Name, FirstUser, "not the password")
+        Dim before = Application.OpenForms.OfType(Of frmBellerophon)().ToList()
         Dim boxes As New MessageBoxes()
         boxes.Run(Sub() login.button1.PerformClick())
         Assert.Contains(boxes.Said, Function(s) s.StartsWith("Error in Login"))
         Assert.True(login.Visible)
-        Assert.DoesNotContain(Application.OpenForms.OfType(Of frmBellerophon)(), Function(f) f.Visible)
+        Assert.DoesNotContain(Application.OpenForms.OfType(Of frmBellerophon)(), Function(f) f.Visible AndAlso Not before.Contains(f))
         login.Close()
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' Answers the program's own message boxes (frmcMsgBox, frmcMsgBoxBig, frmMsgBoxBigNew, frmMsgBoxOKNew) while a step runs, the way a
+' Answers the program's own message boxes (frmcMsgBox, frmcMsgBoxBig, frmMsgBoxBigNew, frmMsgBoxOKNew) and plain MsgBoxes while a step runs, the way a
 ' user would, and keeps what each one said.
 Public Class MessageBoxes
     Public ReadOnly Said As New List(Of String)
@@ -44,6 +44,11 @@ Public Class MessageBoxes
                 Dim box = DirectCast(f, frmMsgBoxOKNew)
                 Said.Add(box.Prompt)
                 box.Button1.PerformClick()
+            ElseIf f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then   ' a plain MsgBox, as Mono shows it
+                Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Said.Add(CStr(f.GetType().GetField("msgbox_text", Hidden).GetValue(f)))
+                Dim buttons = DirectCast(f.GetType().GetField("buttons", Hidden).GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToList()
+                buttons(If(answer = 2 AndAlso buttons.Count > 1, 1, 0)).PerformClick()
             End If
         Next
     End Sub
