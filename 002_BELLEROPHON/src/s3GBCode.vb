@@ -473,7 +473,9 @@ Partial Module s3GBCode
         'Create a linear gradient brush for the background
         brushGrad = New LinearGradientBrush(CType(myOb, SplitterPanel).ClientRectangle, Color.White, Color.FromArgb(stdCRed, stdCGreen, stdCBlue), LinearGradientMode.BackwardDiagonal)
         'Create a bitmap the size of the client area
-        bmp = New Bitmap(CType(myOb, SplitterPanel).Width, CType(myOb, SplitterPanel).Height)
+        ' (its size as a Control's: Mono's SplitterPanel gives Width and Height as 0 while the panel is
+        ' not shown, e.g. on a tab page not selected, where .NET gives 0 only for a collapsed panel)
+        bmp = New Bitmap(CType(myOb, Control).Width, CType(myOb, Control).Height)
         'Get the drawing surface
         g = Graphics.FromImage(bmp)
         'Create a blue pen to draw a border

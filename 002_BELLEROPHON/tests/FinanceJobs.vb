@@ -422,6 +422,24 @@ Public Class FinanceJobs
                 End Sub)
         Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
     End Sub
+    ' Purchasing > PO Collation opens, without a message, on the live normal orders past their amend
+    ' period that are due today.
+    <Fact>
+    Public Sub PoCollationListsTheOrdersToBuyFor()
+        EnterPurchasing()
+        EnterCustomer(939000, "Oak Homes")
+        Dim ord = EnterOrder(939010, 939000, 3)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord, ord, 1, 1)
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    Dim n = s.Boxes.Said.Count
+                    s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
+                    Assert.Empty(s.Boxes.Said.Skip(n))
+                    Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939010")
+                    Assert.Equal({"Oak Homes", "Showroom"}, {2, 3}.Select(Function(i) item.SubItems(i).Text))
+                End Sub)
+    End Sub
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>

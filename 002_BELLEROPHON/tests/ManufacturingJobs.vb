@@ -318,8 +318,9 @@ Public Class ManufacturingJobs
     ' weeks to pull, that are past their amend period and not yet processed.
     <Fact>
     Public Sub ProcessListsListsTheOrdersToProcess()
-        ' (Under Mono its skinning at load says a GDI+ error, making a bitmap of a split panel's size.)
+        Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Cutting", f.GroupCombo.Text)
         s.Boxes.Run(Sub() f.btRefresh.PerformClick())
         Assert.Equal(1, f.lvOrders.Rows.Count)
