@@ -193,7 +193,7 @@ Partial Public Class frmMulVan
         RefreshSprayList(Me.lvSpray, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 0)")
     End Sub
 
-    Private Sub btnCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreate.Click
         btnCreate.Enabled = False
         Cursor.Current = Cursors.WaitCursor
 

@@ -280,6 +280,37 @@ Public Class ManufacturingJobs
         Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems(1).Text = "Gloss White"))
     End Sub
 
+    ' Veneers, Mullions, Specials & Sprayshop's "Add Items to Veneers, Specials and SprayShop from
+    ' Orders" puts the veneered panels of the live orders of the type picked, due within the dates,
+    ' into the Veneers list (a route row each, the order line marked routed); a second add finds
+    ' none new.
+    <Fact>
+    Public Sub VeneersAddsTheOrdersVeneeredPanels()
+        ' A veneered panel (as Stock Records keeps it) in Oak on a live internal order due tomorrow
+        ' (internal and in Oak, so that the other jobs' lists stay as they are).
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900531, 900531, "P720VA", "Veneered panel 720", 900321, "True")
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900531, 900531, 18, 720, 560, 1)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, 900531, 3, 900511)
+        Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnCreate.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim row = f.lvVen.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "900541")
+        Assert.Equal({"Oak", "P720VA", "720", "560", "3"}, {2, 3, 4, 5, 6}.Select(Function(i) row.SubItems(i).Text))
+        Assert.Equal({"VENEER|0|900531"}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900542))
+        Assert.Equal({"True"}, Rows("SELECT sROUTES FROM s3ORDERDETAIL WHERE SYSID = ?", 900542))
+        s.Boxes.Run(Sub() f.btnCreate.PerformClick())
+        Assert.Equal(1, Rows("SELECT SYSID FROM s3FOROUTES WHERE ORDLINEID = ?", 900542).Count)
+        Assert.Equal(1, f.lvVen.Items.Cast(Of ListViewItem)().Count(Function(i) i.Text = "900541"))
+    End Sub
+
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
     ' for that many labels; a scan without the quantity is a wrong barcode.
     <Fact>
