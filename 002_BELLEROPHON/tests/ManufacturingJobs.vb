@@ -358,6 +358,39 @@ Public Class ManufacturingJobs
         Assert.Equal({"Acme Kitchens", "900341"}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
     End Sub
 
+    ' Process Lists' Explode batches a picked order: the made-in parts of its units' bills of
+    ' materials go into the parts to process, and the order is batched and off the list.
+    <Fact>
+    Public Sub ProcessListsExplodesAnOrderIntoItsParts()
+        ' A tall unit made of three shelves (as Stock Records keeps them, the shelf stocked in
+        ' White), a range, and an overdue normal order of one tall unit in that range.
+        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900623, "2", "Shelves")
+        For Each p In {New Object() {900633, "SH500", "Shelf 500", 900623}, New Object() {900634, "TU500", "Tall unit 500", 900321}}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
+        Next
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900633, 900633, 500, 280, 18, 1)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900635, 900634, 900633, 3)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900636, 900633, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900637, 900633, 900636, 0, 0, 0, 0, 0)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900641, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-6", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900641, 900641, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900641, 900641, 1, 1)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900638, "Classic", "CLS", "True")
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900641, 900641, 900634, 1, 900311, 900638)
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = "900641")
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
+        Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"900311|900633|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900641))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900641))
+        Assert.DoesNotContain("900641", f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
+    End Sub
+
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
     ' query still named "New Query" is refused.
     <Fact>
