@@ -281,34 +281,50 @@ Public Class ManufacturingJobs
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop's "Add Items to Veneers, Specials and SprayShop from
-    ' Orders" puts the veneered panels of the live orders of the type picked, due within the dates,
-    ' into the Veneers list (a route row each, the order line marked routed); a second add finds
-    ' none new.
+    ' Orders" takes the live orders of the type picked, due within the dates: their veneered panels
+    ' go into the Veneers list, the parts of their units routed to a special stage into Specials and
+    ' those routed to the spray shop into Sprayshop (a route row each, the order lines marked
+    ' routed); a second add finds none new.
     <Fact>
-    Public Sub VeneersAddsTheOrdersVeneeredPanels()
-        ' A veneered panel (as Stock Records keeps it) in Oak on a live internal order due tomorrow
-        ' (internal and in Oak, so that the other jobs' lists stay as they are).
+    Public Sub VeneersAddsTheOrdersVeneeredPanelsSpecialsAndSprayedParts()
+        ' The machine group's route stages (as Routes adds them); a veneered panel, an end panel
+        ' routed to special shaping, a door routed to the spray shop and a unit made of both (as
+        ' Stock Records and its bill of materials keep them); then a live internal order in Oak due
+        ' tomorrow of the panel and the unit (internal and in Oak, so that the other jobs' lists stay
+        ' as they are).
+        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900521, "Special shaping", "SPL", 5, 900201)
+        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900522, "Spray shop", "SSHOP", 8, 900201)
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900531, 900531, "P720VA", "Veneered panel 720", 900321, "True")
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900531, 900531, 18, 720, 560, 1)
+        For Each p In {New Object() {900531, "P720VA", "Veneered panel 720", 18, 720, 560}, New Object() {900532, "EP720", "End panel 720", 18, 720, 580},
+                       New Object() {900533, "DF500", "Door sprayed 500", 500, 715, 18}, New Object() {900534, "DU600", "Dresser unit 600", 600, 720, 560}}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(2), 900321, "True")
+            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), p(5), 1)
+        Next
+        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900535, 900532, 900521, Now.ToString("MM/dd/yyyy HH:mm:ss"))
+        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900536, 900533, 900522, Now.ToString("MM/dd/yyyy HH:mm:ss"))
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900537, 900534, 900532, 1)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900538, 900534, 900533, 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, 900531, 3, 900511)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, 900534, 1, 900511)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnCreate.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Dim row = f.lvVen.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "900541")
-        Assert.Equal({"Oak", "P720VA", "720", "560", "3"}, {2, 3, 4, 5, 6}.Select(Function(i) row.SubItems(i).Text))
-        Assert.Equal({"VENEER|0|900531"}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900542))
-        Assert.Equal({"True"}, Rows("SELECT sROUTES FROM s3ORDERDETAIL WHERE SYSID = ?", 900542))
+        Dim listed = Function(lv As ListView, cols As Integer()) lv.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "900541").Select(Function(i) String.Join("|", cols.Select(Function(c) i.SubItems(c).Text))).ToList()
+        Assert.Equal({"Oak|P720VA|720|560|3"}, listed(f.lvVen, {2, 3, 4, 5, 6}))
+        Assert.Equal({"EP720|End panel 720|Oak"}, listed(f.lvSpecials, {1, 2, 5}))
+        Assert.Equal({"DF500|Door sprayed 500|Oak"}, listed(f.lvSpray, {1, 2, 5}))
+        Assert.Equal({"900542|VENEER|900531", "900543|SPECIALS|900532", "900543|SPRAYSHOP|900533"},
+                     Rows("SELECT ORDLINEID, TYPE, PARTID FROM s3FOROUTES WHERE STATUS = 0 AND ORDLINEID IN (?, ?) ORDER BY 1, 2", 900542, 900543))
+        Assert.Equal({"True", "True"}, Rows("SELECT sROUTES FROM s3ORDERDETAIL WHERE sORDERID = ?", 900541))
         s.Boxes.Run(Sub() f.btnCreate.PerformClick())
-        Assert.Equal(1, Rows("SELECT SYSID FROM s3FOROUTES WHERE ORDLINEID = ?", 900542).Count)
-        Assert.Equal(1, f.lvVen.Items.Cast(Of ListViewItem)().Count(Function(i) i.Text = "900541"))
+        Assert.Equal(3, Rows("SELECT SYSID FROM s3FOROUTES WHERE ORDLINEID IN (?, ?)", 900542, 900543).Count)
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
