@@ -327,6 +327,34 @@ Public Class ManufacturingJobs
         Assert.Equal(3, Rows("SELECT SYSID FROM s3FOROUTES WHERE ORDLINEID IN (?, ?)", 900542, 900543).Count)
     End Sub
 
+    ' Its Mullions tab's Add Mullions puts the mullions (parts of the mullion material) of the units
+    ' on the live orders of the type picked, due within the dates, into the Mullions list.
+    <Fact>
+    Public Sub MullionsAddsTheOrdersMullions()
+        ' A mullion (as Stock Records keeps it, of the mullion material) in a glazed unit's bill of
+        ' materials; a live internal order in Oak due tomorrow of two glazed units.
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900711, "Ash", "AS", "Pale Ash", "True")
+        For Each p In {New Object() {900731, "MU720", "Mullion 720", 720, 40, 2}, New Object() {900732, "GU500", "Glazed unit 500", 500, 720, 1}}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), 900321, "True")
+            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), 18, p(5))
+        Next
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900733, 900732, 900731, 1)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            900741, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, 900732, 2, 900711)
+        Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.tcMullVan.SelectedTab = f.tpMull)
+        s.Boxes.Run(Sub() f.btnAddMulls.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"MU720|Mullion 720|Ash|2|720|40|YES"}, f.lvMull.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", Enumerable.Range(0, 7).Select(Function(c) i.SubItems(c).Text))))
+        Assert.Equal({"MULLION|0|900731"}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900742))
+    End Sub
+
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
     ' for that many labels; a scan without the quantity is a wrong barcode.
     <Fact>
