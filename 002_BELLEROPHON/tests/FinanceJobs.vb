@@ -175,6 +175,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())   ' (the tab may be open from before)
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
@@ -422,6 +423,147 @@ Public Class FinanceJobs
                 End Sub)
         Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
     End Sub
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
+    Private Sub Picking(ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            s.Boxes.Run(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
+    ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
+    ' New, Yes.
+    Private Function NewCustomer(ByVal name As String, Optional ByVal postCode As String = "AB1 2CD") As frmCusts
+        EnterStock()
+        If CInt(Sql("SELECT COUNT(*) FROM s3CUSTOMERCREDIT").Fields(0).Value) = 0 Then
+            ' (as the credit code and manager code look-ups save them)
+            Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 939003, "30D", "30 days")
+            Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 939004, "AB")
+        End If
+        Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = postCode : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
+        Next
+        f.cboxCustType.SelectedItem = "Trade"
+        s.Boxes.Run(Sub() f.btnSave.PerformClick())
+        Return f
+    End Function
+
+    ' Customers: a trade customer is saved with its invoice, head office and delivery addresses; one
+    ' with a box left empty is refused.
+    <Fact>
+    Public Sub CustomersAddsACustomer()
+        Dim n = s.Boxes.Said.Count
+        NewCustomer("Ivy Lane Ltd", "")
+        Assert.Equal({"Not all the box's have been filled in. Please check and Re-Save."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("0", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd").Fields(0).Value))
+        Dim f = NewCustomer("Ivy Lane Ltd")
+        Assert.Equal("New Customer Details Saved.", s.Boxes.Said.Last())
+        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, STATUS, TYPE FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd")
+        Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
+        Assert.Equal({"1", "930010"}, {CStr(rs.Fields("STATUS").Value), CStr(rs.Fields("TYPE").Value)})
+        Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
+    End Sub
+
+    ' Sales Orders > New Order > Start New: the customer added in Customers is found and used for
+    ' the invoice and the delivery; the order information is picked (a save without the customer's
+    ' reference is refused), then two stock items are added. The order is listed, and once live and
+    ' despatched Invoices lists it and shows its invoice.
+    <Fact>
+    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
+        NewCustomer("Hart Homes")
+        ' (as Ranges, Colours, Stock Records and Sales Order Maint. save them: the range available, in a
+        ' catalogue, with its default colour; a handing for undrilled items; each item published for
+        ' kitchens, in the colour, priced in the range; the order levels 2 and 4 to 7; the user sells)
+        Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
+        Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
+        Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
+        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 939002, "U", "Undrilled")
+        For Each st In {930002, 930003}
+            Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
+            Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
+            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
+            Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
+            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, 100, 50)
+        Next
+        For Each level In {"2", "4", "5", "6", "7"}
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, "STANDARD")
+        Next
+        Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        f.txtCustRefNo.Text = "Hart"
+        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
+        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
+        f.txtCustRefDel.Text = "Hart"
+        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
+        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
+            Picking(Sub() b.PerformClick())
+        Next
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        Assert.Equal("You must Enter a Customer Ref before you can Save the Order.", s.Boxes.Said.Last())
+        f.txtCustRef.Text = "Kitchen 1"
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
+        For Each code In {"BASE600", "WALL500"}
+            ' (the code typed, the box left: the item is looked up in the order's range and colour)
+            f.txtItem.Text = code
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+            f.txtQty.Text = If(code = "BASE600", "2", "1")
+            f.cboxItemHanding.SelectedItem = "U"
+            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Next
+        Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and Start a New Order?",
+                      "You must Enter a Customer Ref before you can Save the Order.", "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+        Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
+        Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
+        Assert.Equal({cust, cust, "930007", "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
+        rs = Sql("SELECT sITEM, sQTY, sRANGE, sCARCASS, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sITEM", ord)
+        Assert.Equal({"930002", "2", "930004", "930005", "100"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
+        rs.MoveNext()
+        Assert.Equal({"930003", "1"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
+        Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
+        Assert.Equal({"Showroom", "Hart Homes", "Enquiry", "Enquiry", "3"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value), CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
+        ' (the order goes live, is delivered today and despatched; the status look-up of the order
+        ' screen is joined to no click in this program, see the report)
+        Sql("UPDATE s3ORDERS SET ORDSTATUS = ?, ORDPROGRESS = ? WHERE SYSID = ?", s3GBCode.cnstLIVEORDER, s3GBCode.cnstDESPATCHED, ord)
+        Sql("UPDATE s3ORDERINFO SET sACTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)
+        EnterReport(939020, "INVOICE")
+        Dim inv = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
+        s.Boxes.Run(Sub() inv.btnRefresh.PerformClick())
+        Dim node = inv.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
+        Assert.Equal("SO" & ord & " | Hart Homes | Showroom (Live Order,Despatched)", node.Text)
+        inv.tvOrds.SelectedNode = node
+        s.Boxes.Run(Sub() inv.btnShowInv.PerformClick())
+        Assert.StartsWith("{s3ORDERS.SYSID} = " & ord & " ", Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(inv.tcInvoice.SelectedTab).SelectionFormula)
+    End Sub
+
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>

@@ -61,3 +61,7 @@ INSERT INTO [dbo].[agSTOCKTRANSACTIONTYPE] ([SYSSTOCKTRANSACTIONTYPE], [sCODE], 
 GO
 INSERT INTO [dbo].[s3RANGECATTYPES] ([SYSID], [rCODE], [rDESCRIPTION]) VALUES (1, 'NOT REQUIRED', 'NOT REQUIRED')
 GO
+INSERT INTO [dbo].[s3KBBTYPE] ([SYSID], [sKBBTYPECODE], [sDESCRIPTION]) VALUES
+  (1, 'K', 'Kitchen'), (2, 'B', 'Bedroom'), (3, 'A', 'Bathroom'), (4, 'AB', 'Bathroom and Bedroom'),
+  (5, 'AK', 'Bathroom and Kitchen'), (6, 'BK', 'Bedroom and Kitchen'), (7, 'O', 'All'), (8, 'X', 'None')
+GO
