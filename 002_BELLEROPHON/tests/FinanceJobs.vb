@@ -356,6 +356,44 @@ Public Class FinanceJobs
         Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
     End Sub
 
+    ' The order typed as the order screen types it, and put on a route of today's, as Manage Routes,
+    ' Route Schedules and Assign Orders write them (ids from id to id + 4).
+    Private Sub PutOnTodaysRoute(ByVal ord As Integer, ByVal id As Integer, ByVal route As String)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", id - 9, ord, 1)
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", id, route, "Bath", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", id + 1, id)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 2, id + 1, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", id + 3, id + 1, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", id + 4, ord, id + 3, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+    End Sub
+
+    ' Deliveries/To Follows and Collection Notes lists the order's two lines under it on today's
+    ' route; Despatch Items with none ticked says so; with both ticked (confirmed) the lines and the
+    ' order are despatched and the order delivered.
+    <Fact>
+    Public Sub DeliveriesDespatchesTheTickedLinesOfAnOrder()
+        EnterCustomer(940000, "Kent Barns")
+        Dim ord = EnterOrder(940010, 940000, CInt(s3GBCode.cnstAWAITDEL))
+        PutOnTodaysRoute(ord, 940020, "Quay")
+        Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "Quay").Nodes.Cast(Of TreeNode)().Single()
+        Assert.Equal({"1 WALL500", "2 BASE600"}, order.Nodes.Cast(Of TreeNode)().Select(Function(t) t.Text).OrderBy(Function(t) t))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
+        For Each item As TreeNode In order.Nodes
+            item.Checked = True
+        Next
+        s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
+        Dim ask = "This will Mark all Ticked Items as Despatched and change the Status/Progress of each Order. Continue?"
+        Assert.Equal({ask, "There are no Items Ticked.", ask, "The Ticked Items have been Marked as Depatched."}, s.Boxes.Said.Skip(n))
+        Assert.Equal({s3GBCode.cnstDESPATCHED, s3GBCode.cnstDESPATCHED}, Enumerable.Range(1, 2).Select(Function(i) CStr(Sql("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", ord + i).Fields(0).Value)))
+        Dim rs = Sql("SELECT ORDSTATUS, ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord)
+        Assert.Equal({s3GBCode.cnstDELIVERED, s3GBCode.cnstDESPATCHED}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
     ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
     ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
     ' (no printer here: the note is written to a file).
@@ -363,17 +401,11 @@ Public Class FinanceJobs
     Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnTodaysRoute()
         EnterCustomer(936000, "Fern Lofts")
         Dim ord = EnterOrder(936010, 936000, CInt(s3GBCode.cnstAWAITDEL))
-        ' as the order screen types the order, and Route Schedules and Assign Orders put it on a route
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
-        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            936022, 936021, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
-        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        PutOnTodaysRoute(ord, 936020, "West")
         EnterReport(936025, "PRE-DELNOTE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
         Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
         Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
         Dim order = route.Nodes.Cast(Of TreeNode)().Single()
