@@ -394,6 +394,30 @@ Public Class FinanceJobs
         Assert.Equal({s3GBCode.cnstDELIVERED, s3GBCode.cnstDESPATCHED}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
+    ' Deliveries/To Follows and Collection Notes lists the order to be collected today under
+    ' [Collections]; Print Collection Notes with none ticked says so; with it ticked it prints its
+    ' collection note (no printer here: the note is written to a file).
+    <Fact>
+    Public Sub CollectionNotesPrintsTheNoteOfAnOrderCollectedToday()
+        EnterCustomer(941000, "Lark Homes")
+        Dim ord = EnterOrder(941010, 941000, CInt(s3GBCode.cnstAWAITDEL), collection:=True)
+        Sql("UPDATE s3ORDERINFO SET sCOLLECTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)   ' (as the order screen's collection date)
+        EnterReport(941020, "COLNOTE")
+        Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "[Collections]").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO941010")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
+        order.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT941020.pdf")
+        IO.File.Delete(pdf)
+        s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
+        Dim ask = "Print Collection Notes for the Ticked Orders to Default Printer?"
+        Assert.Equal({ask, "There are no Purple Collection Orders Ticked.", ask, "The Collection Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
+        Assert.Contains("{s3ORDERS.SYSID} = 941010 ", IO.File.ReadAllText(pdf))
+    End Sub
+
     ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
     ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
     ' (no printer here: the note is written to a file).
