@@ -620,6 +620,34 @@ Public Class FinanceJobs
         Assert.StartsWith("{s3ORDERS.SYSID} = " & ord & " ", Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(inv.tcInvoice.SelectedTab).SelectionFormula)
     End Sub
 
+    ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
+    ' assigned to the buyer picked in the staff list.
+    <Fact>
+    Public Sub CostCentresAddsACostCentreAndAssignsItToTheBuyer()
+        EnterPurchasing()
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    s.Boxes.Run(Sub() menu.bbiCostCentres.PerformClick())
+                    Dim f = Session.Find(Of frmPOCostCentres)(menu.xtcPurchasing.SelectedTabPage)
+                    s.Boxes.Run(Sub() f.btnRefreshStaff.PerformClick())   ' (the tab may be open from before)
+                    Dim n = s.Boxes.Said.Count
+                    f.txtCostCode.Text = "GEN"
+                    f.txtCostDesc.Text = "Workshop"
+                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+                    f.txtCostCode.Text = "WKS"
+                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+                    Dim row = Enumerable.Range(0, f.gvCCodes.RowCount).Single(Function(i) CStr(f.gvCCodes.GetRowCellValue(i, "Code")) = "WKS")
+                    s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+                    f.gvCCodes.ClearSelection()
+                    f.gvCCodes.SelectRow(row)
+                    s.Boxes.Run(Sub() f.btnAssignCostCode.PerformClick())
+                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+                    Dim rs = Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
+                    Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+                End Sub)
+    End Sub
+
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>
