@@ -462,19 +462,25 @@ Public Class FinanceJobs
         Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
     End Sub
     ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
-    ' message. (PO Collation and Suppliers are left out: see the report.)
+    ' message; Suppliers shows the first supplier with the document stored for it. (PO Collation is
+    ' left out: see the report.)
     <Fact>
     Public Sub PurchasingScreensOpen()
         EnterPurchasing()
+        ' (as the document store's Add writes a document for the supplier)
+        Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            934020, "pricelist.pdf", ".pdf", 1, Now.ToString("MM/dd/yyyy H:mm"), s.Main.UserId, "Suppliers", "", "TIMB")
         AsBuyer(Sub()
                     Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
                     Dim n = s.Boxes.Said.Count
-                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres}.Select(
+                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres, menu.bbiSupps}.Select(
                         Function(b)
                             s.Boxes.Run(Sub() b.PerformClick())
                             Return menu.xtcPurchasing.SelectedTabPage.Text
                         End Function).ToList()
-                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres"}, opened)
+                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres", "Suppliers"}, opened)
+                    Dim supps = Session.Find(Of frmSupps)(menu.xtcPurchasing.SelectedTabPage)
+                    Assert.Equal({"TIMB", "Supplier Documents(1)"}, {supps.txtSuppCode.Text, supps.xtpSuppDocs.Text})
                     Assert.Empty(s.Boxes.Said.Skip(n))
                 End Sub)
         Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
