@@ -227,11 +227,32 @@ Public Class FinanceJobs
         AsBuyer(Sub()
                     NewPurchaseOrder()
                     AuthorisePurchaseOrder()
+                    OrderPurchaseOrder()
                     InvoicePurchaseOrder()
                 End Sub)
     End Sub
 
-    ' PO Invoicing lists the purchase order once ordered (as All PO's marks it); Set All Invoiced
+    ' My PO's lists the buyer's authorised order; Order with no way of sending it ticked is refused,
+    ' and printing it needs a printer, which this machine has none of (so do e-mail and fax: a mail
+    ' server, a fax printer); the order stays unordered.
+    Private Sub OrderPurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiMyPO.PerformClick())
+        Dim f = Session.Find(Of frmPOMy)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1").Selected = True)
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnOrderPO.PerformClick())
+        s.Boxes.Run(Sub() f.lboxOrderOpts.SetItemChecked(0, True))
+        s.Boxes.Run(Sub() f.lboxPrintOpts.SetItemChecked(1, True))
+        s.Boxes.Run(Sub() f.btnOrderPO.PerformClick())
+        Assert.Equal({"You must have at least one 'Order This P.O. Options' ticked before you can Order this Purchase Order.", "Order This Purchase Order?",
+                      "You do not have any installed Printers. Either install one or choose another Order Option."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("N", CStr(Sql("SELECT ISNULL(pORDERED, 'N') FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+    End Sub
+
+    ' PO Invoicing lists the purchase order once ordered (as My PO's Order marks it); Set All Invoiced
     ' (confirmed) invoices its line in full.
     Private Sub InvoicePurchaseOrder()
         Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
