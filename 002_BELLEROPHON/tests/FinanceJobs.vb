@@ -218,7 +218,8 @@ Public Class FinanceJobs
 
     ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
-    ' refused.
+    ' refused. It is then authorised, offered for ordering in My PO's, invoiced and un-ordered in
+    ' All PO's (the steps below).
     <Fact>
     Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
@@ -229,6 +230,7 @@ Public Class FinanceJobs
                     AuthorisePurchaseOrder()
                     OrderPurchaseOrder()
                     InvoicePurchaseOrder()
+                    UnOrderPurchaseOrder()
                 End Sub)
     End Sub
 
@@ -300,6 +302,22 @@ Public Class FinanceJobs
         Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
         Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("Y", CStr(Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+    End Sub
+
+    ' All PO's lists the ordered purchase order; Un-Order (confirmed) takes it back to authorised, as
+    ' nothing of it was received.
+    Private Sub UnOrderPurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiAllPO.PerformClick())
+        Dim f = Session.Find(Of frmPOAll)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1").Selected = True)
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnUnOrder.PerformClick())
+        Assert.Equal({"Mark this P.O. as Un-Ordered?", "The P.O.'s Ordered Status was Changed."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT ISNULL(pORDERED, 'N'), pSTATUS FROM s3POMAIN WHERE pPONO = ?", 1)
+        Assert.Equal({"N", "AUT"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
     ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
