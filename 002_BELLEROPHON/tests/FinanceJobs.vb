@@ -693,6 +693,35 @@ Public Class FinanceJobs
                 End Sub)
     End Sub
 
+    ' Purchasing > Old PO Collation for History lists the live order delivered today; a click on it
+    ' shows its order levels and outlet, and its three lines (the bought-in hinges among them).
+    <Fact>
+    Public Sub OldPOCollationShowsAnOrdersLines()
+        EnterPurchasing()
+        EnterCustomer(942000, "Moor Homes")
+        Dim ord = EnterOrder(942010, 942000, CInt(s3GBCode.cnstAWAITDEL))
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4, 4)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord + 4, ord, 1, 1)
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    s.Boxes.Run(Sub() menu.bbiOldPOColl.PerformClick())
+                    Dim f = Session.Find(Of frmPOCollation)(menu.xtcPurchasing.SelectedTabPage)
+                    Dim n = s.Boxes.Said.Count
+                    f.dtpFrom.Value = Today
+                    f.dtpTo.Value = Today
+                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO942010")
+                    item.Selected = True
+                    ' (a left click on the order)
+                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+                    s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
+                    Assert.Empty(s.Boxes.Said.Skip(n))
+                    Assert.Equal("Items for SO942010", f.tcFactOrders.SelectedTab.Text)
+                    Assert.Equal({"1.KITCHEN 2. 3.NORMAL 4. 5. 6. 7.", "Showroom"}, {f.txtOrderLevels.Text, f.lblOutlet.Text})
+                    Assert.Equal({"1 WALL500", "2 BASE600", "6 HINGE1"}, f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(t) t))
+                End Sub)
+    End Sub
+
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>
