@@ -175,6 +175,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())   ' (the tab may be open from before)
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
@@ -217,7 +218,8 @@ Public Class FinanceJobs
 
     ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
-    ' refused.
+    ' refused. It is then authorised, offered for ordering in My PO's, invoiced and un-ordered in
+    ' All PO's (the steps below).
     <Fact>
     Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
@@ -226,11 +228,33 @@ Public Class FinanceJobs
         AsBuyer(Sub()
                     NewPurchaseOrder()
                     AuthorisePurchaseOrder()
+                    OrderPurchaseOrder()
                     InvoicePurchaseOrder()
+                    UnOrderPurchaseOrder()
                 End Sub)
     End Sub
 
-    ' PO Invoicing lists the purchase order once ordered (as All PO's marks it); Set All Invoiced
+    ' My PO's lists the buyer's authorised order; Order with no way of sending it ticked is refused,
+    ' and printing it needs a printer, which this machine has none of (so do e-mail and fax: a mail
+    ' server, a fax printer); the order stays unordered.
+    Private Sub OrderPurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiMyPO.PerformClick())
+        Dim f = Session.Find(Of frmPOMy)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1").Selected = True)
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnOrderPO.PerformClick())
+        s.Boxes.Run(Sub() f.lboxOrderOpts.SetItemChecked(0, True))
+        s.Boxes.Run(Sub() f.lboxPrintOpts.SetItemChecked(1, True))
+        s.Boxes.Run(Sub() f.btnOrderPO.PerformClick())
+        Assert.Equal({"You must have at least one 'Order This P.O. Options' ticked before you can Order this Purchase Order.", "Order This Purchase Order?",
+                      "You do not have any installed Printers. Either install one or choose another Order Option."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("N", CStr(Sql("SELECT ISNULL(pORDERED, 'N') FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+    End Sub
+
+    ' PO Invoicing lists the purchase order once ordered (as My PO's Order marks it); Set All Invoiced
     ' (confirmed) invoices its line in full.
     Private Sub InvoicePurchaseOrder()
         Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
@@ -278,6 +302,22 @@ Public Class FinanceJobs
         Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
         Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("Y", CStr(Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+    End Sub
+
+    ' All PO's lists the ordered purchase order; Un-Order (confirmed) takes it back to authorised, as
+    ' nothing of it was received.
+    Private Sub UnOrderPurchaseOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiAllPO.PerformClick())
+        Dim f = Session.Find(Of frmPOAll)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "1").Selected = True)
+        Assert.Equal("1", f.lblOrderNo.Text)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnUnOrder.PerformClick())
+        Assert.Equal({"Mark this P.O. as Un-Ordered?", "The P.O.'s Ordered Status was Changed."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT ISNULL(pORDERED, 'N'), pSTATUS FROM s3POMAIN WHERE pPONO = ?", 1)
+        Assert.Equal({"N", "AUT"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
     ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
@@ -355,6 +395,68 @@ Public Class FinanceJobs
         Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
     End Sub
 
+    ' The order typed as the order screen types it, and put on a route of today's, as Manage Routes,
+    ' Route Schedules and Assign Orders write them (ids from id to id + 4).
+    Private Sub PutOnTodaysRoute(ByVal ord As Integer, ByVal id As Integer, ByVal route As String)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", id - 9, ord, 1)
+        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", id, route, "Bath", "True", "False", "False")
+        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", id + 1, id)
+        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 2, id + 1, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
+        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", id + 3, id + 1, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", id + 4, ord, id + 3, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+    End Sub
+
+    ' Deliveries/To Follows and Collection Notes lists the order's two lines under it on today's
+    ' route; Despatch Items with none ticked says so; with both ticked (confirmed) the lines and the
+    ' order are despatched and the order delivered.
+    <Fact>
+    Public Sub DeliveriesDespatchesTheTickedLinesOfAnOrder()
+        EnterCustomer(940000, "Kent Barns")
+        Dim ord = EnterOrder(940010, 940000, CInt(s3GBCode.cnstAWAITDEL))
+        PutOnTodaysRoute(ord, 940020, "Quay")
+        Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "Quay").Nodes.Cast(Of TreeNode)().Single()
+        Assert.Equal({"1 WALL500", "2 BASE600"}, order.Nodes.Cast(Of TreeNode)().Select(Function(t) t.Text).OrderBy(Function(t) t))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
+        For Each item As TreeNode In order.Nodes
+            item.Checked = True
+        Next
+        s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
+        Dim ask = "This will Mark all Ticked Items as Despatched and change the Status/Progress of each Order. Continue?"
+        Assert.Equal({ask, "There are no Items Ticked.", ask, "The Ticked Items have been Marked as Depatched."}, s.Boxes.Said.Skip(n))
+        Assert.Equal({s3GBCode.cnstDESPATCHED, s3GBCode.cnstDESPATCHED}, Enumerable.Range(1, 2).Select(Function(i) CStr(Sql("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", ord + i).Fields(0).Value)))
+        Dim rs = Sql("SELECT ORDSTATUS, ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord)
+        Assert.Equal({s3GBCode.cnstDELIVERED, s3GBCode.cnstDESPATCHED}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' Deliveries/To Follows and Collection Notes lists the order to be collected today under
+    ' [Collections]; Print Collection Notes with none ticked says so; with it ticked it prints its
+    ' collection note (no printer here: the note is written to a file).
+    <Fact>
+    Public Sub CollectionNotesPrintsTheNoteOfAnOrderCollectedToday()
+        EnterCustomer(941000, "Lark Homes")
+        Dim ord = EnterOrder(941010, 941000, CInt(s3GBCode.cnstAWAITDEL), collection:=True)
+        Sql("UPDATE s3ORDERINFO SET sCOLLECTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)   ' (as the order screen's collection date)
+        EnterReport(941020, "COLNOTE")
+        Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "[Collections]").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO941010")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
+        order.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT941020.pdf")
+        IO.File.Delete(pdf)
+        s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
+        Dim ask = "Print Collection Notes for the Ticked Orders to Default Printer?"
+        Assert.Equal({ask, "There are no Purple Collection Orders Ticked.", ask, "The Collection Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
+        Assert.Contains("{s3ORDERS.SYSID} = 941010 ", IO.File.ReadAllText(pdf))
+    End Sub
+
     ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
     ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
     ' (no printer here: the note is written to a file).
@@ -362,17 +464,11 @@ Public Class FinanceJobs
     Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnTodaysRoute()
         EnterCustomer(936000, "Fern Lofts")
         Dim ord = EnterOrder(936010, 936000, CInt(s3GBCode.cnstAWAITDEL))
-        ' as the order screen types the order, and Route Schedules and Assign Orders put it on a route
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", 936011, ord, 1)
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 936020, "West", "Bath", "True", "False", "False")
-        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 936021, 936020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            936022, 936021, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
-        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 936023, 936021, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", 936024, ord, 936023, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        PutOnTodaysRoute(ord, 936020, "West")
         EnterReport(936025, "PRE-DELNOTE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
         Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
         Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
         Dim order = route.Nodes.Cast(Of TreeNode)().Single()
@@ -405,19 +501,25 @@ Public Class FinanceJobs
         Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
     End Sub
     ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
-    ' message. (PO Collation and Suppliers are left out: see the report.)
+    ' message; Suppliers shows the first supplier with the document stored for it. (PO Collation is
+    ' left out: see the report.)
     <Fact>
     Public Sub PurchasingScreensOpen()
         EnterPurchasing()
+        ' (as the document store's Add writes a document for the supplier)
+        Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            934020, "pricelist.pdf", ".pdf", 1, Now.ToString("MM/dd/yyyy H:mm"), s.Main.UserId, "Suppliers", "", "TIMB")
         AsBuyer(Sub()
                     Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
                     Dim n = s.Boxes.Said.Count
-                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres}.Select(
+                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres, menu.bbiSupps}.Select(
                         Function(b)
                             s.Boxes.Run(Sub() b.PerformClick())
                             Return menu.xtcPurchasing.SelectedTabPage.Text
                         End Function).ToList()
-                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres"}, opened)
+                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres", "Suppliers"}, opened)
+                    Dim supps = Session.Find(Of frmSupps)(menu.xtcPurchasing.SelectedTabPage)
+                    Assert.Equal({"TIMB", "Supplier Documents(1)"}, {supps.txtSuppCode.Text, supps.xtpSuppDocs.Text})
                     Assert.Empty(s.Boxes.Said.Skip(n))
                 End Sub)
         Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
@@ -427,8 +529,8 @@ Public Class FinanceJobs
     <Fact>
     Public Sub PoCollationListsTheOrdersToBuyFor()
         EnterPurchasing()
-        EnterCustomer(939000, "Oak Homes")
-        Dim ord = EnterOrder(939010, 939000, 3)
+        EnterCustomer(939500, "Oak Homes")
+        Dim ord = EnterOrder(939510, 939500, 3)
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord, ord, 1, 1)
         AsBuyer(Sub()
                     Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
@@ -436,10 +538,209 @@ Public Class FinanceJobs
                     s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
                     Assert.Empty(s.Boxes.Said.Skip(n))
                     Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
-                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939010")
+                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939510")
                     Assert.Equal({"Oak Homes", "Showroom"}, {2, 3}.Select(Function(i) item.SubItems(i).Text))
                 End Sub)
     End Sub
+
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
+    Private Sub Picking(ByVal stepToRun As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            s.Boxes.Run(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
+    ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
+    ' New, Yes.
+    Private Function NewCustomer(ByVal name As String, Optional ByVal postCode As String = "AB1 2CD") As frmCusts
+        EnterStock()
+        If CInt(Sql("SELECT COUNT(*) FROM s3CUSTOMERCREDIT").Fields(0).Value) = 0 Then
+            ' (as the credit code and manager code look-ups save them)
+            Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 939003, "30D", "30 days")
+            Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 939004, "AB")
+        End If
+        Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = postCode : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
+        Next
+        f.cboxCustType.SelectedItem = "Trade"
+        s.Boxes.Run(Sub() f.btnSave.PerformClick())
+        Return f
+    End Function
+
+    ' Customers: a trade customer is saved with its invoice, head office and delivery addresses; one
+    ' with a box left empty is refused.
+    <Fact>
+    Public Sub CustomersAddsACustomer()
+        Dim n = s.Boxes.Said.Count
+        NewCustomer("Ivy Lane Ltd", "")
+        Assert.Equal({"Not all the box's have been filled in. Please check and Re-Save."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("0", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd").Fields(0).Value))
+        Dim f = NewCustomer("Ivy Lane Ltd")
+        Assert.Equal("New Customer Details Saved.", s.Boxes.Said.Last())
+        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, STATUS, TYPE FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd")
+        Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
+        Assert.Equal({"1", "930010"}, {CStr(rs.Fields("STATUS").Value), CStr(rs.Fields("TYPE").Value)})
+        Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
+    End Sub
+
+    ' Sales Orders > New Order > Start New: the customer added in Customers is found and used for
+    ' the invoice and the delivery; the order information is picked (a save without the customer's
+    ' reference is refused), then two stock items are added. The order is listed, and once live and
+    ' despatched Invoices lists it and shows its invoice.
+    <Fact>
+    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
+        NewCustomer("Hart Homes")
+        ' (as Ranges, Colours, Stock Records and Sales Order Maint. save them: the range available, in a
+        ' catalogue, with its default colour; a handing for undrilled items; each item published for
+        ' kitchens, in the colour, priced in the range; the order levels 2 and 4 to 7; the user sells)
+        Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
+        Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
+        Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
+        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 939002, "U", "Undrilled")
+        For Each st In {930002, 930003}
+            Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
+            Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
+            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
+            Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
+            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, 100, 50)
+        Next
+        For Each level In {"2", "4", "5", "6", "7"}
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, "STANDARD")
+        Next
+        Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        f.txtCustRefNo.Text = "Hart"
+        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
+        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
+        f.txtCustRefDel.Text = "Hart"
+        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
+        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
+            Picking(Sub() b.PerformClick())
+        Next
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        Assert.Equal("You must Enter a Customer Ref before you can Save the Order.", s.Boxes.Said.Last())
+        f.txtCustRef.Text = "Kitchen 1"
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
+        For Each code In {"BASE600", "WALL500"}
+            ' (the code typed, the box left: the item is looked up in the order's range and colour)
+            f.txtItem.Text = code
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+            f.txtQty.Text = If(code = "BASE600", "2", "1")
+            f.cboxItemHanding.SelectedItem = "U"
+            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Next
+        Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and Start a New Order?",
+                      "You must Enter a Customer Ref before you can Save the Order.", "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+        Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
+        Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
+        Assert.Equal({cust, cust, "930007", "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
+        rs = Sql("SELECT sITEM, sQTY, sRANGE, sCARCASS, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sITEM", ord)
+        Assert.Equal({"930002", "2", "930004", "930005", "100"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
+        rs.MoveNext()
+        Assert.Equal({"930003", "1"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
+        Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
+        Assert.Equal({"Showroom", "Hart Homes", "Enquiry", "Enquiry", "3"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value), CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
+        ' (the order goes live, is delivered today and despatched; the status look-up of the order
+        ' screen is joined to no click in this program, see the report)
+        Sql("UPDATE s3ORDERS SET ORDSTATUS = ?, ORDPROGRESS = ? WHERE SYSID = ?", s3GBCode.cnstLIVEORDER, s3GBCode.cnstDESPATCHED, ord)
+        Sql("UPDATE s3ORDERINFO SET sACTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)
+        EnterReport(939020, "INVOICE")
+        Dim inv = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
+        s.Boxes.Run(Sub() inv.btnRefresh.PerformClick())
+        Dim node = inv.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
+        Assert.Equal("SO" & ord & " | Hart Homes | Showroom (Live Order,Despatched)", node.Text)
+        inv.tvOrds.SelectedNode = node
+        s.Boxes.Run(Sub() inv.btnShowInv.PerformClick())
+        Assert.StartsWith("{s3ORDERS.SYSID} = " & ord & " ", Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(inv.tcInvoice.SelectedTab).SelectionFormula)
+    End Sub
+
+    ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
+    ' assigned to the buyer picked in the staff list.
+    <Fact>
+    Public Sub CostCentresAddsACostCentreAndAssignsItToTheBuyer()
+        EnterPurchasing()
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    s.Boxes.Run(Sub() menu.bbiCostCentres.PerformClick())
+                    Dim f = Session.Find(Of frmPOCostCentres)(menu.xtcPurchasing.SelectedTabPage)
+                    s.Boxes.Run(Sub() f.btnRefreshStaff.PerformClick())   ' (the tab may be open from before)
+                    Dim n = s.Boxes.Said.Count
+                    f.txtCostCode.Text = "GEN"
+                    f.txtCostDesc.Text = "Workshop"
+                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+                    f.txtCostCode.Text = "WKS"
+                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+                    Dim row = Enumerable.Range(0, f.gvCCodes.RowCount).Single(Function(i) CStr(f.gvCCodes.GetRowCellValue(i, "Code")) = "WKS")
+                    s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+                    f.gvCCodes.ClearSelection()
+                    f.gvCCodes.SelectRow(row)
+                    s.Boxes.Run(Sub() f.btnAssignCostCode.PerformClick())
+                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+                    Dim rs = Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
+                    Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+                End Sub)
+    End Sub
+
+    ' Purchasing > Old PO Collation for History lists the live order delivered today; a click on it
+    ' shows its order levels and outlet, and its three lines (the bought-in hinges among them).
+    <Fact>
+    Public Sub OldPOCollationShowsAnOrdersLines()
+        EnterPurchasing()
+        EnterCustomer(942000, "Moor Homes")
+        Dim ord = EnterOrder(942010, 942000, CInt(s3GBCode.cnstAWAITDEL))
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4, 4)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord + 4, ord, 1, 1)
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    s.Boxes.Run(Sub() menu.bbiOldPOColl.PerformClick())
+                    Dim f = Session.Find(Of frmPOCollation)(menu.xtcPurchasing.SelectedTabPage)
+                    Dim n = s.Boxes.Said.Count
+                    f.dtpFrom.Value = Today
+                    f.dtpTo.Value = Today
+                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO942010")
+                    item.Selected = True
+                    ' (a left click on the order)
+                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+                    s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
+                    Assert.Empty(s.Boxes.Said.Skip(n))
+                    Assert.Equal("Items for SO942010", f.tcFactOrders.SelectedTab.Text)
+                    Assert.Equal({"1.KITCHEN 2. 3.NORMAL 4. 5. 6. 7.", "Showroom"}, {f.txtOrderLevels.Text, f.lblOutlet.Text})
+                    Assert.Equal({"1 WALL500", "2 BASE600", "6 HINGE1"}, f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(t) t))
+                End Sub)
+    End Sub
+
     ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>
