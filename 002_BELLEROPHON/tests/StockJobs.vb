@@ -507,19 +507,40 @@ Public Class StockJobs
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
     End Sub
 
-    ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
-    ' picked from its list. (No screen enters price groups, so a new range stops there; see the report.)
+    ' Ranges adds two ranges, each with the price group and catalogue type picked from their lists,
+    ' and lists them; a range whose name is taken already is refused.
     <Fact>
-    Public Sub RangesWantAPriceGroupAndCatalogueType()
+    Public Sub RangesAddsTwoRangesAndRefusesADuplicate()
         Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        For Each name In {"Oak Shaker", "Walnut Slab"}
+            f.txtRangeName.Text = name
+            Picking(Sub() f.btLUPriceGroup.PerformClick())
+            Picking(Sub() f.btLUCatType.PerformClick())
+            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Saying(Sub() f.btAddRange.PerformClick()))
+        Next
+        Dim listed = f.lvRanges.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "Oak Shaker" OrElse i.Text = "Walnut Slab").ToList()
+        Assert.Equal({"Oak Shaker", "Walnut Slab"}, listed.Select(Function(i) i.Text))
+        Assert.All(listed, Sub(i) Assert.Equal({"0", "NOT REQUIRED"}, {i.SubItems(1).Text, i.SubItems(6).Text}))
         f.txtRangeName.Text = "Oak Shaker"
-        Dim refusal = "You must Enter a Range Name, Price Group and Catalogue Type for the New Range."
-        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
-        Picking(Sub() f.btLUCatType.PerformClick())
-        Assert.Equal("NOT REQUIRED", f.txtCatType.Text)
-        Assert.Equal("1", f.lblCatTypeID.Text)
-        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
-        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+        Picking(Sub() f.btLUPriceGroup.PerformClick())
+        Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+    End Sub
+
+    ' Routes New adds a route stage (description, code, cost) to the default machine group and lists it.
+    <Fact>
+    Public Sub RoutesNewAddsARouteStage()
+        DefaultMachineGroup(7992001, "Drilling")
+        Dim f = Session.Find(Of frmRoutes)(OpenFresh(Stock, "Routes New"))
+        f.TxtRouteName.Text = "Hinge bore"
+        f.TxtCode.Text = "HB1"
+        f.TxtCost.Text = "1.5"
+        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Assert.Empty(said)
+        Dim v = f.GvRoutes
+        Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
+        Assert.Equal({"HB1", "1.5"}, {CStr(v.GetRowCellValue(row, "Code")), Convert.ToString(v.GetRowCellValue(row, "Cost"))})
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
