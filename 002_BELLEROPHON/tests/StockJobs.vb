@@ -71,7 +71,7 @@ Public Class StockJobs
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
         Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sINGUIDE, sMADEIN, sTAGGED, sPUBLISH, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, 'False', 'False', 'False', 'True', 'E')", id + 1, id, code, code & " item", code & " item", id + 6)
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
         Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
@@ -90,8 +90,11 @@ Public Class StockJobs
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
                                    Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
+                                   ok.PerformClick()
                                    name.Text = file
-                                   All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open").PerformClick()
+                                   ok.PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -231,6 +234,91 @@ Public Class StockJobs
         Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
 
+    ' Stock Records finds an item in edit mode, its code typed in and searched for.
+    Private Function FindItem(ByVal code As String) As frmStockRecords
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(code, f.lProductCode.Text)
+        Return f
+    End Function
+
+    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
+    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' Stock Records' Levels tab adds a location to an item's range and shows it; the same location
+    ' a second time is refused.
+    <Fact>
+    Public Sub StockRecordsAddsALocationToAnItemsRange()
+        StockItemWithARange(7993000, "PANEL7", "Maple")
+        Dim f = FindItem("PANEL7")
+        Reveal(f.lvRangeLevels)
+        f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
+        Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal("7993005", Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", 7993000, 7993002))
+        Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
+        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+    End Sub
+
+    ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
+    ' supplier's code and description for it.
+    <Fact>
+    Public Sub StockRecordsAddsASupplierAndItsCodeToARange()
+        StockItemWithARange(7994000, "DRAWER8", "Beech")
+        Me.Supplier(7994010, "RUN", "Runner Supplies")
+        Dim f = FindItem("DRAWER8")
+        Reveal(f.lvRanges)
+        f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Beech").Selected = True
+        Assert.Empty(PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Dim tagged = f.lvSupps.Items.Cast(Of ListViewItem)().Single()
+        Assert.Equal({"Runner Supplies", "X", "7994010"}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        tagged.Selected = True
+        f.tbNewSuppCode.Text = "R-800"
+        f.tbNewSuppDesc.Text = "Runner 800"
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        Dim r = Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
+        Assert.Equal({"Runner 800", "7994010", "7994003"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
+    ' Stock Records' Structure tab: a new item's structure takes its sizes through the edit box, each
+    ' saved to the item's structure row.
+    <Fact>
+    Public Sub StockRecordsSetsAnItemsStructureSizes()
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbNewItem.Text = "SIDE720"
+        Click(f.btAddNewItem)
+        f.tbCode.Text = "SIDE720"
+        Assert.Empty(Click(f.bCodeSearch))
+        For Each size In {New With {.Box = f.lXd, .Value = "720"}, New With {.Box = f.lyd, .Value = "560"}, New With {.Box = f.lzd, .Value = "18"}}
+            Reveal(size.Box)
+            s.Boxes.Run(Sub() Invoke(size.Box, "OnClick", EventArgs.Empty))
+            f.EditBox.Text = size.Value
+            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Next
+        Dim r = Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
+        Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
     ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
     ' current level, the location's count and the stock transactions follow.
     <Fact>
@@ -328,7 +416,7 @@ Public Class StockJobs
         ' every published item: not only those in the guide, of any room
         f.cboxAvail.Checked = False
         f.cboxKit.Checked = False
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.Delete(file)
         Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
@@ -352,7 +440,7 @@ Public Class StockJobs
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
             "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
@@ -553,7 +641,7 @@ Public Class StockJobs
         ' the supplier's code for the item, as the Stock Records supplier tab writes it
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
             7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
         Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
         WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
