@@ -319,6 +319,24 @@ Public Class StockJobs
         Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
+    ' Stock Records' Costing tab costs an item from its bill of materials: two of a bought-in part
+    ' whose range costs 8 make the item's colour cost 16, on average costing.
+    <Fact>
+    Public Sub StockRecordsCostsAnItemFromItsParts()
+        StockItemWithARange(7995000, "UNIT9", "Ash")
+        StockItemWithARange(7995100, "HINGE9", "Steel")
+        ' two of the part on the item's bill of materials (BOM tab) and a colour of the item (Colours tab)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, 2, 0)", 7995007, 7995000, 7995100)
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
+            7995009, "Sage", "SAG", "Sage", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID, sCOST, sCOSTTYPE) VALUES (?, ?, ?, 0, '')", 7995008, 7995009, 7995000)
+        Dim f = FindItem("UNIT9")
+        Assert.Empty(Click(f.btCostCurrent))
+        Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
+        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 7995008)
+        Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
     ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
     ' current level, the location's count and the stock transactions follow.
     <Fact>
