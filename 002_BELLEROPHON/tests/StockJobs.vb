@@ -575,7 +575,7 @@ Public Class StockJobs
         Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
         f.ChkX.Checked = True
-        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
@@ -607,7 +607,7 @@ Public Class StockJobs
         f.tbCode.Text = "EB1"
         Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
         f.tbCost.Text = "2.5"
-        Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
+        Assert.Empty(Saying(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
@@ -641,7 +641,7 @@ Public Class StockJobs
         f.TxtRouteName.Text = "Hinge bore"
         f.TxtCode.Text = "HB1"
         f.TxtCost.Text = "1.5"
-        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
         Assert.Empty(said)
         Dim v = f.GvRoutes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
@@ -706,24 +706,5 @@ Public Class StockJobs
     ' The default machine group the route screens take: the first of the default ones by name, last first.
     Private Function DefaultGroupId() As String
         Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
-    End Function
-
-    ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
-    Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
-        Dim said As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
-                                   said.Add(String.Join(" ", All(Of Control)(d).Select(Function(c) c.Text)))
-                                   d.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            said.AddRange(Saying(stepToRun))
-        Finally
-            t.Stop()
-        End Try
-        Return said
     End Function
 End Class
