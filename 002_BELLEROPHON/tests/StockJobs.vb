@@ -71,7 +71,7 @@ Public Class StockJobs
     Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
         Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN, sPUBLISH) VALUES (?, ?, ?, ?, ?, ?, 'False', 'True')", id + 1, id, code, code & " item", code & " item", id + 6)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sINGUIDE, sMADEIN, sTAGGED, sPUBLISH, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, 'False', 'False', 'False', 'True', 'E')", id + 1, id, code, code & " item", code & " item", id + 6)
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
         Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
@@ -90,8 +90,11 @@ Public Class StockJobs
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
                                    Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
+                                   ok.PerformClick()
                                    name.Text = file
-                                   All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open").PerformClick()
+                                   ok.PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -231,6 +234,109 @@ Public Class StockJobs
         Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
 
+    ' Stock Records finds an item in edit mode, its code typed in and searched for.
+    Private Function FindItem(ByVal code As String) As frmStockRecords
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(code, f.lProductCode.Text)
+        Return f
+    End Function
+
+    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
+    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' Stock Records' Levels tab adds a location to an item's range and shows it; the same location
+    ' a second time is refused.
+    <Fact>
+    Public Sub StockRecordsAddsALocationToAnItemsRange()
+        StockItemWithARange(7993000, "PANEL7", "Maple")
+        Dim f = FindItem("PANEL7")
+        Reveal(f.lvRangeLevels)
+        f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
+        Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal("7993005", Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", 7993000, 7993002))
+        Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
+        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+    End Sub
+
+    ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
+    ' supplier's code and description for it.
+    <Fact>
+    Public Sub StockRecordsAddsASupplierAndItsCodeToARange()
+        StockItemWithARange(7994000, "DRAWER8", "Beech")
+        Me.Supplier(7994010, "RUN", "Runner Supplies")
+        Dim f = FindItem("DRAWER8")
+        Reveal(f.lvRanges)
+        f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Beech").Selected = True
+        Assert.Empty(PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Dim tagged = f.lvSupps.Items.Cast(Of ListViewItem)().Single()
+        Assert.Equal({"Runner Supplies", "X", "7994010"}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        tagged.Selected = True
+        f.tbNewSuppCode.Text = "R-800"
+        f.tbNewSuppDesc.Text = "Runner 800"
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        Dim r = Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
+        Assert.Equal({"Runner 800", "7994010", "7994003"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
+    ' Stock Records' Structure tab: a new item's structure takes its sizes through the edit box, each
+    ' saved to the item's structure row.
+    <Fact>
+    Public Sub StockRecordsSetsAnItemsStructureSizes()
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbNewItem.Text = "SIDE720"
+        Click(f.btAddNewItem)
+        f.tbCode.Text = "SIDE720"
+        Assert.Empty(Click(f.bCodeSearch))
+        For Each size In {New With {.Box = f.lXd, .Value = "720"}, New With {.Box = f.lyd, .Value = "560"}, New With {.Box = f.lzd, .Value = "18"}}
+            Reveal(size.Box)
+            s.Boxes.Run(Sub() Invoke(size.Box, "OnClick", EventArgs.Empty))
+            f.EditBox.Text = size.Value
+            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Next
+        Dim r = Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
+        Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
+    ' Stock Records' Costing tab costs an item from its bill of materials: two of a bought-in part
+    ' whose range costs 8 make the item's colour cost 16, on average costing.
+    <Fact>
+    Public Sub StockRecordsCostsAnItemFromItsParts()
+        StockItemWithARange(7995000, "UNIT9", "Ash")
+        StockItemWithARange(7995100, "HINGE9", "Steel")
+        ' two of the part on the item's bill of materials (BOM tab) and a colour of the item (Colours tab)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, 2, 0)", 7995007, 7995000, 7995100)
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
+            7995009, "Sage", "SAG", "Sage", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID, sCOST, sCOSTTYPE) VALUES (?, ?, ?, 0, '')", 7995008, 7995009, 7995000)
+        Dim f = FindItem("UNIT9")
+        Assert.Empty(Click(f.btCostCurrent))
+        Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
+        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 7995008)
+        Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
     ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
     ' current level, the location's count and the stock transactions follow.
     <Fact>
@@ -328,7 +434,7 @@ Public Class StockJobs
         ' every published item: not only those in the guide, of any room
         f.cboxAvail.Checked = False
         f.cboxKit.Checked = False
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.Delete(file)
         Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
@@ -352,7 +458,7 @@ Public Class StockJobs
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
         Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
             "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
@@ -469,7 +575,7 @@ Public Class StockJobs
         Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
         f.ChkX.Checked = True
-        Dim said = RawBoxes(Sub() f.BtnAdd.PerformClick())
+        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
@@ -501,25 +607,46 @@ Public Class StockJobs
         f.tbCode.Text = "EB1"
         Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
         f.tbCost.Text = "2.5"
-        Assert.Empty(RawBoxes(Sub() f.btAddColourSelection.PerformClick()))
+        Assert.Empty(Saying(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
     End Sub
 
-    ' Ranges wants a name, a price group and a catalogue type for a new range; the catalogue type is
-    ' picked from its list. (No screen enters price groups, so a new range stops there; see the report.)
+    ' Ranges adds two ranges, each with the price group and catalogue type picked from their lists,
+    ' and lists them; a range whose name is taken already is refused.
     <Fact>
-    Public Sub RangesWantAPriceGroupAndCatalogueType()
+    Public Sub RangesAddsTwoRangesAndRefusesADuplicate()
         Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        For Each name In {"Oak Shaker", "Walnut Slab"}
+            f.txtRangeName.Text = name
+            Picking(Sub() f.btLUPriceGroup.PerformClick())
+            Picking(Sub() f.btLUCatType.PerformClick())
+            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Saying(Sub() f.btAddRange.PerformClick()))
+        Next
+        Dim listed = f.lvRanges.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "Oak Shaker" OrElse i.Text = "Walnut Slab").ToList()
+        Assert.Equal({"Oak Shaker", "Walnut Slab"}, listed.Select(Function(i) i.Text))
+        Assert.All(listed, Sub(i) Assert.Equal({"0", "NOT REQUIRED"}, {i.SubItems(1).Text, i.SubItems(6).Text}))
         f.txtRangeName.Text = "Oak Shaker"
-        Dim refusal = "You must Enter a Range Name, Price Group and Catalogue Type for the New Range."
-        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
-        Picking(Sub() f.btLUCatType.PerformClick())
-        Assert.Equal("NOT REQUIRED", f.txtCatType.Text)
-        Assert.Equal("1", f.lblCatTypeID.Text)
-        Assert.Equal({refusal}, Saying(Sub() f.btAddRange.PerformClick()))
-        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+        Picking(Sub() f.btLUPriceGroup.PerformClick())
+        Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+    End Sub
+
+    ' Routes New adds a route stage (description, code, cost) to the default machine group and lists it.
+    <Fact>
+    Public Sub RoutesNewAddsARouteStage()
+        DefaultMachineGroup(7992001, "Drilling")
+        Dim f = Session.Find(Of frmRoutes)(OpenFresh(Stock, "Routes New"))
+        f.TxtRouteName.Text = "Hinge bore"
+        f.TxtCode.Text = "HB1"
+        f.TxtCost.Text = "1.5"
+        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
+        Assert.Empty(said)
+        Dim v = f.GvRoutes
+        Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
+        Assert.Equal({"HB1", "1.5"}, {CStr(v.GetRowCellValue(row, "Code")), Convert.ToString(v.GetRowCellValue(row, "Cost"))})
+        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
@@ -532,7 +659,7 @@ Public Class StockJobs
         ' the supplier's code for the item, as the Stock Records supplier tab writes it
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
             7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & s.Main.UserId & ".csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
         Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
         WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
@@ -579,24 +706,5 @@ Public Class StockJobs
     ' The default machine group the route screens take: the first of the default ones by name, last first.
     Private Function DefaultGroupId() As String
         Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
-    End Function
-
-    ' Runs a step that may show a plain message box (MsgBox) and closes each, keeping its text.
-    Private Function RawBoxes(ByVal stepToRun As Action) As List(Of String)
-        Dim said As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
-                                   said.Add(String.Join(" ", All(Of Control)(d).Select(Function(c) c.Text)))
-                                   d.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            said.AddRange(Saying(stepToRun))
-        Finally
-            t.Stop()
-        End Try
-        Return said
     End Function
 End Class

@@ -65,3 +65,5 @@ INSERT INTO [dbo].[s3KBBTYPE] ([SYSID], [sKBBTYPECODE], [sDESCRIPTION]) VALUES
   (1, 'K', 'Kitchen'), (2, 'B', 'Bedroom'), (3, 'A', 'Bathroom'), (4, 'AB', 'Bathroom and Bedroom'),
   (5, 'AK', 'Bathroom and Kitchen'), (6, 'BK', 'Bedroom and Kitchen'), (7, 'O', 'All'), (8, 'X', 'None')
 GO
+INSERT INTO [dbo].[s3PRICEGROUPS] ([SYSID], [pPRICEGROUP], [pGROUPDESC]) VALUES (0, '0', 'NOT REQUIRED')
+GO
