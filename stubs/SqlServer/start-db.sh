@@ -13,7 +13,11 @@ grep -q '^host all postgres 127.0.0.1/32 trust' "$conf/pg_hba.conf" ||
 if pg_ctlcluster 15 main status >/dev/null 2>&1; then pg_ctlcluster 15 main reload; else pg_ctlcluster 15 main start; fi
 psql="env PGOPTIONS=--client-min-messages=warning psql -X -q -h 127.0.0.1 -p 5432 -U postgres -v ON_ERROR_STOP=1"
 $psql -d postgres -c "ALTER SYSTEM SET datestyle = 'ISO, MDY'" \
-  -c "ALTER SYSTEM SET search_path = dbo, public, pg_catalog" -c "SELECT pg_reload_conf()" >/dev/null
+  -c "ALTER SYSTEM SET search_path = dbo, public, pg_catalog" -c "ALTER SYSTEM SET max_connections = 400" \
+  -c "SELECT pg_reload_conf()" >/dev/null
+# max_connections takes a restart: each test session logs in on a database of its own and keeps its connections
+[ "$($psql -d postgres -Atc "SHOW max_connections")" = 400 ] ||
+  pg_ctlcluster 15 main restart
 for db in $($psql -d postgres -Atc "SELECT datname FROM pg_database WHERE datallowconn"); do
   $psql -d "$db" -f tsql.sql >/dev/null
 done
