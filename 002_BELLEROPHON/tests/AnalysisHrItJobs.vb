@@ -435,6 +435,23 @@ Public Class HrJobs
         MyBase.New(s, out)
     End Sub
 
+    ' The staff screen's calendar, as HR's Staff button shows it: its staff list page chosen and the
+    ' list filled afresh (Clear), with what the earlier jobs added.
+    Private Function StaffList(ByRef staff As frmHRStaff) As frmHRCalendar
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Run(Sub() hr.barbttnStaff.PerformClick())
+        staff = Session.Find(Of frmHRStaff)(hr)
+        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
+        Dim cal = Session.Find(Of frmHRCalendar)(staff)
+        Assert.Empty(Says(Sub() cal.bttnClear.PerformClick()))
+        Return cal
+    End Function
+
+    ' Focuses a member of staff on the list by name.
+    Private Shared Sub Choose(ByVal cal As frmHRCalendar, ByVal name As String)
+        cal.gridViewStaff.FocusedRowHandle = Enumerable.Range(0, cal.gridViewStaff.RowCount).Single(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name")) = name)
+    End Sub
+
     ' HR opens each screen of its ribbon (staff, maintenance, scheduling, correspondence,
     ' overview) without a message; the staff screen lists the staff, and the schedule's pages load
     ' as they are chosen.
@@ -446,14 +463,65 @@ Public Class HrJobs
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
             Assert.Empty(Says(Sub() b.PerformClick()))
         Next
-        Assert.Equal({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).Skip(hr.tbMain.TabPages.Count - 5))
-        Dim cal = Session.Find(Of frmHRCalendar)(hr)
+        ' (each page once, whichever job of this class opened it first)
+        Dim pages = hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).ToList()
+        Assert.All({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, Sub(p) Assert.Single(pages, p))
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
         Assert.Contains("Harriet Resources", Enumerable.Range(0, cal.gridViewStaff.RowCount).Select(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name"))))
         Dim sched = Session.Find(Of frmHRSched)(hr)
         For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
             Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
             Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
         Next
+    End Sub
+
+    ' The staff screen's calendar shows in its page; Staff View opens the chosen member's details in
+    ' a page of their name, a double-click on the list does the same, and a member already open is
+    ' brought forward, not opened twice.
+    <Fact>
+    Public Sub StaffViewOpensAMembersDetails()
+        AddStaff(950011, "Vera", "Viewer", 1, False)
+        AddStaff(950012, "Dan", "Double", 1, False)
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Assert.True(cal.Visible)
+        Choose(cal, "Vera Viewer")
+        Assert.Empty(Says(Sub() cal.bttnStaffView.PerformClick()))
+        Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
+        Assert.Equal("VERA", Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage).myStaffID)
+        Dim list = cal.gridStaff.Controls.OfType(Of DataGridView)().First()
+        Choose(cal, "Dan Double")
+        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Equal("Dan Double", staff.tabStaff.SelectedTabPage.Text)
+        Choose(cal, "Vera Viewer")
+        Dim pages = staff.tabStaff.TabPages.Count
+        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
+        Assert.Equal(pages, staff.tabStaff.TabPages.Count)
+    End Sub
+
+    ' The fingerprint reader has no sensor: New Print starts it and no image ever comes, so the
+    ' template it saves to the thumb is empty (zeros), which the thumb's column does not take: the
+    ' program says so, stops the reader and keeps the member's print row with no thumb.
+    <Fact>
+    Public Sub NewPrintWithNoSensorSavesNoThumb()
+        AddStaff(950021, "Fay", "Finger", 1, False)
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Fay Finger")
+        Run(Sub() cal.bttnStaffView.PerformClick())
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Run(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageClockIn)
+        Assert.Empty(Says(Sub() d.bttnInsert.PerformClick()))
+        Assert.Equal("Save Print To Selected Finger", d.bttnInsert.Text)
+        d.gridviewPrint.FocusedRowHandle = 0
+        Assert.Equal({"There was an Error Saving the File."}, Says(Sub() d.bttnInsert.PerformClick()))
+        Assert.Equal("New Print", d.bttnInsert.Text)
+        Assert.False(d.bttnCancelPrint.Visible)
+        Assert.True(IsDBNull(d.gridviewPrint.GetRowCellValue(0, "Print")))
+        Dim rs = Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", "FAY")
+        Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
     ' Time and Attendance opens in the HR screen with no message; its card view of who is in is

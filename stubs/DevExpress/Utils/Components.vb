@@ -3,8 +3,11 @@
 Namespace DevExpress.Utils
 
     ' The serialized images of a designer file's image collection; kept as the object it was read as.
+    ' Images holds the pictures it carries (none in a stream written before they were kept).
     <Serializable>
     Public Class ImageCollectionStreamer
+        <Runtime.Serialization.OptionalField>
+        Public Images As Image()
     End Class
 
     Public Class ImageCollection
@@ -20,7 +23,17 @@ Namespace DevExpress.Utils
         End Sub
 
         Public Property ImageSize As Size = New Size(16, 16)
+        Private mStream As Object
         Public Property ImageStream As Object
+            Get
+                Return mStream
+            End Get
+            Set(value As Object)
+                mStream = value
+                Dim s = TryCast(value, ImageCollectionStreamer)
+                If s IsNot Nothing AndAlso s.Images IsNot Nothing Then mImages.AddRange(s.Images)
+            End Set
+        End Property
 
         Public ReadOnly Property Images As Images
             Get

@@ -424,6 +424,19 @@ Namespace DevExpress.XtraEditors
             If value AndAlso Not TopLevel AndAlso Parent Is Nothing AndAlso Not IsHandleCreated Then CreateControl()
         End Sub
 
+        ' A shown form that stops being top-level stays shown, as in Windows Forms; Mono hides it
+        ' (its TopLevel setter sets Visible to the new value), so that it never shows in its parent.
+        Public Shadows Property TopLevel As Boolean
+            Get
+                Return MyBase.TopLevel
+            End Get
+            Set(value As Boolean)
+                Dim shown = Visible
+                MyBase.TopLevel = value
+                If shown AndAlso Not value Then Visible = True
+            End Set
+        End Property
+
         ' Such a form loads once: Mono makes its window again when it is given its parent, and would
         ' raise Load a second time.
         Private mLoaded As Boolean

@@ -92,7 +92,7 @@ CREATE TABLE [dbo].[agHRMAINT] (
   [SYSHRMAINT] int NULL, [sTYPE] nvarchar(255) NULL, [vVALUE] float NULL)
 GO
 CREATE TABLE [dbo].[agHRPRINT] (
-  [SYSHRPRINT] int NULL, [iLITTLE] int NULL, [iMIDDLE] int NULL, [iRING] int NULL, [iTHUMB] int NULL,
+  [SYSHRPRINT] int NULL, [iINDEX] int NULL, [iLITTLE] int NULL, [iMIDDLE] int NULL, [iRING] int NULL, [iTHUMB] int NULL,
   [sSTAFFID] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[agHRSIGNGROUPS] (
