@@ -524,6 +524,26 @@ Public Class HrJobs
         Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
+    ' The schedule's pages load what was entered as they are chosen: the courses page the courses
+    ' set up under HR maintenance, the special dates page the company's special dates.
+    <Fact>
+    Public Sub SchedulePagesLoadAsTheyAreChosen()
+        Sql("INSERT INTO agHRTRAININGCOURSES (SYSHRTRAININGCOURSES, iLEVELS, sCOURSENAME, sDESC, iDAYS, iHOURS, iMINS) VALUES (?, ?, ?, ?, ?, ?, ?)", 950101, 1, "First Aid", "Basic first aid", 1, 0, 0)
+        Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sNOTES, sAUTHORISEDBY, sNAME, bPAYED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            950102, "-1", "12/26/" & Today.Year & " 09:00:00", "12/26/" & Today.Year & " 17:00:00", "Holiday", "Office closed", "ADMIN", "Boxing Day", "True")
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Run(Sub() hr.barbttnSched.PerformClick())
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        Dim names = Function(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String) Enumerable.Range(0, v.RowCount).Select(Function(r) CStr(v.GetRowCellValue(r, col))).ToList()
+        For Each pg In {sched.tabpageTraining, sched.tabpagePlans, sched.tabpageCourses}
+            Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
+            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+        Next
+        Assert.Contains("First Aid", names(sched.gridviewSchedCourses, "Course Name"))
+        Assert.Empty(Says(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
+        Assert.Contains("Boxing Day", names(sched.gridviewDates, "Name"))
+    End Sub
+
     ' Time and Attendance opens in the HR screen with no message; its card view of who is in is
     ' painted once, not over and over.
     <Fact>
