@@ -108,11 +108,11 @@ Public MustInherit Class AnalysisHrItSteps
     End Sub
 
     ' A member of staff as Staff/Users saves one, in a department, with a user of the same id when
-    ' asked (the jobs alert the user a job is given to).
+    ' asked (the jobs alert the user a job is given to), else user 0 as that screen writes.
     Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
         If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
         Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, If(user, CObj(id), DBNull.Value), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+            id, If(user, id, 0), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
     End Sub
 
     ' A Customer Services call as the Log saves it.
@@ -214,6 +214,29 @@ Public Class AnalysisHrItJobs
         Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
         Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
+    End Sub
+
+    ' A call can be given to a member of staff with no login (user 0): the job is saved and the
+    ' alert goes to no user, with no error; with no e-mail address the program says it sent none
+    ' (and then that it was sent: its own words).
+    <Fact>
+    Public Sub LogGivesACallToStaffWithNoLogin()
+        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921011, "E-mail")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921012, "RTN", "Return")
+        AddCustomer(921013, 502, "Smith Joinery")
+        AddStaff(921014, "Nora", "Nologin", 1, True)
+        Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
+        Run(Sub() f.btnStartNew.PerformClick())
+        Dim jobNo = CInt(f.txtJobNo.Text)
+        f.txtCustNo.Text = "502"
+        f.cboxComType.Text = "E-mail"
+        f.cboxReqType.Text = "Return"
+        f.cboxPriority.Text = "LOW"
+        f.cboxGivenTo.Text = "Nora Nologin"
+        f.txtNotes.Text = "Wrong colour"
+        Assert.Equal({"The Job has been Saved.", "Could not send Assignment Email as the person the job has been Assigned to has no Email Address setup.", "The Assignment Email was sent."},
+                     Says(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("921014", CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
     End Sub
 
     ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
@@ -320,6 +343,26 @@ Public Class AnalysisHrItJobs
         Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
         Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
         Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
+    End Sub
+
+    ' Log Scheduler counts each day's calls not yet completed and lists the first day's: the
+    ' customer, the request type and the priority.
+    <Fact>
+    Public Sub LogSchedulerShowsTheDaysCalls()
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921021, "INS", "Installation")
+        AddCustomer(921022, 503, "Green Homes")
+        Dim due = Today.ToString("MM/dd/yyyy")
+        ' as the Log saves a call: the priority's id in cPRIORITY and cDAYSTOCOMP
+        For Each j In {({"921023", "OPEN"}), ({"921024", "COMPLETED"})}
+            Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cREQUESTFROM, cREQTYPE, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY, cDAYSTOCOMP) " &
+                "VALUES (?, ?, ?, 921022, 921021, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, 1, ?, 1, 1)", j(0), j(0), due, j(1), due, due)
+        Next
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
+        Dim f = Session.Find(Of frmCustServSched)(page)
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "921023")
+        Assert.Equal({"Green Homes", "Installation", "HIGH"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Assert.Equal(Today.ToString("ddd, dd MMM yyyy") & " has 1 job(s)", f.lblJobStats.Text)
     End Sub
 
     ' Sales Analysis charts the orders of each period of the year, for all the sales outlets
