@@ -28,6 +28,12 @@ Public MustInherit Class AnalysisHrItSteps
     Protected Sub Run(ByVal stepToRun As Action)
         Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
+                               ' a plain MsgBox (Mono's message box form): its OK, as a user clicks it
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   s.Boxes.Said.Add(CStr(If(text Is Nothing, f.Text, text.GetValue(f))))
+                                   f.Close()
+                               Next
                                For Each f In Application.OpenForms.OfType(Of frmMsgBoxBigNew)().Where(Function(x) x.Visible).ToList()
                                    ' Xvfb has no window manager to activate a shown dialog, and the box
                                    ' gives its buttons their answers only when activated.
@@ -442,6 +448,53 @@ Public Class AnalysisHrItJobs
         Loop
         Dim y = Today.Year.ToString()
         Assert.Equal({"1|60|600|970101|RETAIL|" & y, "2|40|400|970101|RETAIL|" & y, "3|0|0|970101|RETAIL|" & y}, rows)
+    End Sub
+
+    ' Intake Analysis totals the divisions set up in Report Admin: a division grouped by customer
+    ' type, with a statistical column of the units of a stock type ordered, and its SQL generated;
+    ' Generate Totals then sums an order of this period.
+    <Fact>
+    Public Sub IntakeAnalysisTotalsTheUnitsOrdered()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        Insert("s3STAFFDIVISIONS", "SYSID, CODE, DIVISION", 990001, "IN", "Intake")
+        Insert("s3CUSTOMERTYPES", "SYSID, CODE, DESCRIPTION, DIVISIONID", 990002, "TR", "Trade", 990001)
+        Insert("s3STOCKTYPES", "SYSID, sTYPECODE, sTYPEDESC", 990003, "99", "Doors")
+        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, 990003)
+        Insert("s3CUSTOMER", "SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE", 990005, 990, "Trade Doors Ltd", "", 990002)
+        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, 990005, Today.ToString("MM/dd/yyyy"))
+        Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
+        Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
+        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
+        ' Report Admin, from System Options
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        Run(Sub() m.bbiReportAdmin.PerformClick())
+        Dim a = Session.Find(Of frmIntakeAnalysisAdmin)(m.xtcSystem.SelectedTabPage)
+        Dim click = Function(b As Control) Says(Sub() Invoke(b, "OnClick", EventArgs.Empty))
+        a.cbDivision.SelectedItem = "Intake"
+        a.cbGrouping.SelectedItem = "Customer Type"
+        a.lbCustTypes.SetItemChecked(0, True)
+        Assert.Empty(click(a.btnAddGroup))
+        a.txtColType.SelectedItem = "STATISTICAL"
+        a.chLBInvField.SelectedItem = "[Doors]"
+        Assert.Empty(click(a.SimpleButton1))
+        Assert.Equal({"No column name entered."}, click(a.btnAdd))
+        a.txtColName.Text = "Units"
+        a.CheckEdit5.Checked = True
+        Assert.Equal({"[Doors]"}, click(a.btnAdd))
+        Assert.Equal({"SQL successfully generated for intake reports."}, click(a.SimpleButton4))
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Run(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis"))
+        Dim f = Session.Find(Of frmIntakeAnalysis)(page)
+        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Dim division = Session.Find(Of ucAnalCont)(f)
+        Assert.Equal("Intake Division", division.LabelControl1.Text)
+        Assert.Equal({"Trade", "5.00"}, {CStr(division.GridView1.GetRowCellValue(0, division.GridView1.Columns(0))), CStr(division.GridView1.GetRowCellValue(0, "Units"))})
+        Assert.Equal("5", f.txtGrandTotStat.Text)
     End Sub
 
     ' Intake Analysis, once the financial periods are set up as its message asks, opens on the

@@ -170,10 +170,10 @@ CREATE TABLE [dbo].[agHRTRAININGPREREQS] (
 GO
 CREATE TABLE [dbo].[agINTAKEANALYSIS2] (
   [addToSum] bit NULL, [colBGCol] int NULL, [colTextCol] int NULL, [colTitle] nvarchar(255) NULL,
-  [colType] nvarchar(255) NULL, [diffField] bit NULL, [fieldOrder] int NULL, [iDIVISIONID] int NULL,
+  [colType] nvarchar(255) NULL, [diffField] bit NULL, [fieldOrder] int NULL, [iDIVISIONID] nvarchar(255) NULL,
   [incLastYear] bit NULL, [priceType] nvarchar(255) NULL, [sEquation] nvarchar(max) NULL,
   [sOrdLvl1] nvarchar(255) NULL, [sOrdLvl2] nvarchar(255) NULL, [sOrdLvl3] nvarchar(255) NULL,
-  [sOrdLvl4] nvarchar(255) NULL, [sOrdLvl5] int NULL, [sOrdLvl6] nvarchar(255) NULL,
+  [sOrdLvl4] nvarchar(255) NULL, [sOrdLvl5] nvarchar(255) NULL, [sOrdLvl6] nvarchar(255) NULL,
   [sOrdLvl7] nvarchar(255) NULL, [sOrdStatus] nvarchar(255) NULL, [sTotalEquation] nvarchar(max) NULL,
   [sysIntakeAnalysis] int NULL, [totField] int NULL)
 GO
