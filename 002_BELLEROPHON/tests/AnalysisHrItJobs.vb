@@ -28,12 +28,6 @@ Public MustInherit Class AnalysisHrItSteps
     Protected Sub Run(ByVal stepToRun As Action)
         Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
-                               ' a plain MsgBox (Mono's message box form): its OK, as a user clicks it
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
-                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   s.Boxes.Said.Add(CStr(If(text Is Nothing, f.Text, text.GetValue(f))))
-                                   f.Close()
-                               Next
                                For Each f In Application.OpenForms.OfType(Of frmMsgBoxBigNew)().Where(Function(x) x.Visible).ToList()
                                    ' Xvfb has no window manager to activate a shown dialog, and the box
                                    ' gives its buttons their answers only when activated.
