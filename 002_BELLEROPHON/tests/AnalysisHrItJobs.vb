@@ -108,11 +108,11 @@ Public MustInherit Class AnalysisHrItSteps
     End Sub
 
     ' A member of staff as Staff/Users saves one, in a department, with a user of the same id when
-    ' asked (the jobs alert the user a job is given to).
+    ' asked (the jobs alert the user a job is given to), else user 0 as that screen writes.
     Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
         If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
         Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, If(user, CObj(id), DBNull.Value), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+            id, If(user, id, 0), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
     End Sub
 
     ' A Customer Services call as the Log saves it.
@@ -214,6 +214,29 @@ Public Class AnalysisHrItJobs
         Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
         Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
+    End Sub
+
+    ' A call can be given to a member of staff with no login (user 0): the job is saved and the
+    ' alert goes to no user, with no error; with no e-mail address the program says it sent none
+    ' (and then that it was sent: its own words).
+    <Fact>
+    Public Sub LogGivesACallToStaffWithNoLogin()
+        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921011, "E-mail")
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921012, "RTN", "Return")
+        AddCustomer(921013, 502, "Smith Joinery")
+        AddStaff(921014, "Nora", "Nologin", 1, True)
+        Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
+        Run(Sub() f.btnStartNew.PerformClick())
+        Dim jobNo = CInt(f.txtJobNo.Text)
+        f.txtCustNo.Text = "502"
+        f.cboxComType.Text = "E-mail"
+        f.cboxReqType.Text = "Return"
+        f.cboxPriority.Text = "LOW"
+        f.cboxGivenTo.Text = "Nora Nologin"
+        f.txtNotes.Text = "Wrong colour"
+        Assert.Equal({"The Job has been Saved.", "Could not send Assignment Email as the person the job has been Assigned to has no Email Address setup.", "The Assignment Email was sent."},
+                     Says(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("921014", CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
     End Sub
 
     ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
@@ -322,6 +345,26 @@ Public Class AnalysisHrItJobs
         Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
     End Sub
 
+    ' Log Scheduler counts each day's calls not yet completed and lists the first day's: the
+    ' customer, the request type and the priority.
+    <Fact>
+    Public Sub LogSchedulerShowsTheDaysCalls()
+        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921021, "INS", "Installation")
+        AddCustomer(921022, 503, "Green Homes")
+        Dim due = Today.ToString("MM/dd/yyyy")
+        ' as the Log saves a call: the priority's id in cPRIORITY and cDAYSTOCOMP
+        For Each j In {({"921023", "OPEN"}), ({"921024", "COMPLETED"})}
+            Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cREQUESTFROM, cREQTYPE, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY, cDAYSTOCOMP) " &
+                "VALUES (?, ?, ?, 921022, 921021, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, 1, ?, 1, 1)", j(0), j(0), due, j(1), due, due)
+        Next
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(Says(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
+        Dim f = Session.Find(Of frmCustServSched)(page)
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "921023")
+        Assert.Equal({"Green Homes", "Installation", "HIGH"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Assert.Equal(Today.ToString("ddd, dd MMM yyyy") & " has 1 job(s)", f.lblJobStats.Text)
+    End Sub
+
     ' Sales Analysis charts the orders of each period of the year, for all the sales outlets
     ' set up, and shows the figures under the chart when asked.
     <Fact>
@@ -401,6 +444,53 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"1|60|600|970101|RETAIL|" & y, "2|40|400|970101|RETAIL|" & y, "3|0|0|970101|RETAIL|" & y}, rows)
     End Sub
 
+    ' Intake Analysis totals the divisions set up in Report Admin: a division grouped by customer
+    ' type, with a statistical column of the units of a stock type ordered, and its SQL generated;
+    ' Generate Totals then sums an order of this period.
+    <Fact>
+    Public Sub IntakeAnalysisTotalsTheUnitsOrdered()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        Insert("s3STAFFDIVISIONS", "SYSID, CODE, DIVISION", 990001, "IN", "Intake")
+        Insert("s3CUSTOMERTYPES", "SYSID, CODE, DESCRIPTION, DIVISIONID", 990002, "TR", "Trade", 990001)
+        Insert("s3STOCKTYPES", "SYSID, sTYPECODE, sTYPEDESC", 990003, "99", "Doors")
+        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, 990003)
+        Insert("s3CUSTOMER", "SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE", 990005, 990, "Trade Doors Ltd", "", 990002)
+        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, 990005, Today.ToString("MM/dd/yyyy"))
+        Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
+        Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
+        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
+        ' Report Admin, from System Options
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        Run(Sub() m.bbiReportAdmin.PerformClick())
+        Dim a = Session.Find(Of frmIntakeAnalysisAdmin)(m.xtcSystem.SelectedTabPage)
+        Dim click = Function(b As Control) Says(Sub() Invoke(b, "OnClick", EventArgs.Empty))
+        a.cbDivision.SelectedItem = "Intake"
+        a.cbGrouping.SelectedItem = "Customer Type"
+        a.lbCustTypes.SetItemChecked(0, True)
+        Assert.Empty(click(a.btnAddGroup))
+        a.txtColType.SelectedItem = "STATISTICAL"
+        a.chLBInvField.SelectedItem = "[Doors]"
+        Assert.Empty(click(a.SimpleButton1))
+        Assert.Equal({"No column name entered."}, click(a.btnAdd))
+        a.txtColName.Text = "Units"
+        a.CheckEdit5.Checked = True
+        Assert.Equal({"[Doors]"}, click(a.btnAdd))
+        Assert.Equal({"SQL successfully generated for intake reports."}, click(a.SimpleButton4))
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Run(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis"))
+        Dim f = Session.Find(Of frmIntakeAnalysis)(page)
+        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Dim division = Session.Find(Of ucAnalCont)(f)
+        Assert.Equal("Intake Division", division.LabelControl1.Text)
+        Assert.Equal({"Trade", "5.00"}, {CStr(division.GridView1.GetRowCellValue(0, division.GridView1.Columns(0))), CStr(division.GridView1.GetRowCellValue(0, "Units"))})
+        Assert.Equal("5", f.txtGrandTotStat.Text)
+    End Sub
+
     ' Intake Analysis, once the financial periods are set up as its message asks, opens on the
     ' current period with last year's dates beside it and no message; Generate Totals sums the
     ' divisions set up in Report Admin (none yet: nothing to sum, no error). Printing finds no
@@ -435,6 +525,23 @@ Public Class HrJobs
         MyBase.New(s, out)
     End Sub
 
+    ' The staff screen's calendar, as HR's Staff button shows it: its staff list page chosen and the
+    ' list filled afresh (Clear), with what the earlier jobs added.
+    Private Function StaffList(ByRef staff As frmHRStaff) As frmHRCalendar
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Run(Sub() hr.barbttnStaff.PerformClick())
+        staff = Session.Find(Of frmHRStaff)(hr)
+        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
+        Dim cal = Session.Find(Of frmHRCalendar)(staff)
+        Assert.Empty(Says(Sub() cal.bttnClear.PerformClick()))
+        Return cal
+    End Function
+
+    ' Focuses a member of staff on the list by name.
+    Private Shared Sub Choose(ByVal cal As frmHRCalendar, ByVal name As String)
+        cal.gridViewStaff.FocusedRowHandle = Enumerable.Range(0, cal.gridViewStaff.RowCount).Single(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name")) = name)
+    End Sub
+
     ' HR opens each screen of its ribbon (staff, maintenance, scheduling, correspondence,
     ' overview) without a message; the staff screen lists the staff, and the schedule's pages load
     ' as they are chosen.
@@ -446,14 +553,85 @@ Public Class HrJobs
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
             Assert.Empty(Says(Sub() b.PerformClick()))
         Next
-        Assert.Equal({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).Skip(hr.tbMain.TabPages.Count - 5))
-        Dim cal = Session.Find(Of frmHRCalendar)(hr)
+        ' (each page once, whichever job of this class opened it first)
+        Dim pages = hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).ToList()
+        Assert.All({"frmStaff", "frmMaint", "frmSched", "frmCorr", "frmOverview"}, Sub(p) Assert.Single(pages, p))
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
         Assert.Contains("Harriet Resources", Enumerable.Range(0, cal.gridViewStaff.RowCount).Select(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name"))))
         Dim sched = Session.Find(Of frmHRSched)(hr)
         For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
             Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
             Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
         Next
+    End Sub
+
+    ' The staff screen's calendar shows in its page; Staff View opens the chosen member's details in
+    ' a page of their name, a double-click on the list does the same, and a member already open is
+    ' brought forward, not opened twice.
+    <Fact>
+    Public Sub StaffViewOpensAMembersDetails()
+        AddStaff(950011, "Vera", "Viewer", 1, False)
+        AddStaff(950012, "Dan", "Double", 1, False)
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Assert.True(cal.Visible)
+        Choose(cal, "Vera Viewer")
+        Assert.Empty(Says(Sub() cal.bttnStaffView.PerformClick()))
+        Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
+        Assert.Equal("VERA", Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage).myStaffID)
+        Dim list = cal.gridStaff.Controls.OfType(Of DataGridView)().First()
+        Choose(cal, "Dan Double")
+        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Equal("Dan Double", staff.tabStaff.SelectedTabPage.Text)
+        Choose(cal, "Vera Viewer")
+        Dim pages = staff.tabStaff.TabPages.Count
+        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
+        Assert.Equal(pages, staff.tabStaff.TabPages.Count)
+    End Sub
+
+    ' The fingerprint reader has no sensor: New Print starts it and no image ever comes, so the
+    ' template it saves to the thumb is empty (zeros), which the thumb's column does not take: the
+    ' program says so, stops the reader and keeps the member's print row with no thumb.
+    <Fact>
+    Public Sub NewPrintWithNoSensorSavesNoThumb()
+        AddStaff(950021, "Fay", "Finger", 1, False)
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Fay Finger")
+        Run(Sub() cal.bttnStaffView.PerformClick())
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Run(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageClockIn)
+        Assert.Empty(Says(Sub() d.bttnInsert.PerformClick()))
+        Assert.Equal("Save Print To Selected Finger", d.bttnInsert.Text)
+        d.gridviewPrint.FocusedRowHandle = 0
+        Assert.Equal({"There was an Error Saving the File."}, Says(Sub() d.bttnInsert.PerformClick()))
+        Assert.Equal("New Print", d.bttnInsert.Text)
+        Assert.False(d.bttnCancelPrint.Visible)
+        Assert.True(IsDBNull(d.gridviewPrint.GetRowCellValue(0, "Print")))
+        Dim rs = Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", "FAY")
+        Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' The schedule's pages load what was entered as they are chosen: the courses page the courses
+    ' set up under HR maintenance, the special dates page the company's special dates.
+    <Fact>
+    Public Sub SchedulePagesLoadAsTheyAreChosen()
+        Sql("INSERT INTO agHRTRAININGCOURSES (SYSHRTRAININGCOURSES, iLEVELS, sCOURSENAME, sDESC, iDAYS, iHOURS, iMINS) VALUES (?, ?, ?, ?, ?, ?, ?)", 950101, 1, "First Aid", "Basic first aid", 1, 0, 0)
+        Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sNOTES, sAUTHORISEDBY, sNAME, bPAYED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            950102, "-1", "12/26/" & Today.Year & " 09:00:00", "12/26/" & Today.Year & " 17:00:00", "Holiday", "Office closed", "ADMIN", "Boxing Day", "True")
+        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Run(Sub() hr.barbttnSched.PerformClick())
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        Dim names = Function(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String) Enumerable.Range(0, v.RowCount).Select(Function(r) CStr(v.GetRowCellValue(r, col))).ToList()
+        For Each pg In {sched.tabpageTraining, sched.tabpagePlans, sched.tabpageCourses}
+            Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
+            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+        Next
+        Assert.Contains("First Aid", names(sched.gridviewSchedCourses, "Course Name"))
+        Assert.Empty(Says(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
+        Assert.Contains("Boxing Day", names(sched.gridviewDates, "Name"))
     End Sub
 
     ' Time and Attendance opens in the HR screen with no message; its card view of who is in is
