@@ -55,12 +55,14 @@ Public Class HelpdeskJobs
         Assert.Equal("SkinNav:Black", s.Main.nbcMain.PaintStyleName)
     End Sub
 
-    ' My System Alerts lists the unread messages the system sent the user.
+    ' My System Alerts lists the unread messages the system sent the user, and puts them on its calendar.
     <Fact>
     Public Sub MySystemAlertsListsTheSystemsMessages()
         Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False")
+        Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmSysAlerts)(OpenFresh("User Options", "My System Alerts"))
+        Assert.Empty(s.Boxes.Said.Skip(n))   ' (the message goes on its calendar too, at its time)
         Assert.Equal(1, f.GridViewAlerts.RowCount)
         Assert.Equal("Backup finished", CStr(f.GridViewAlerts.GetRowCellValue(0, "Message")))
         Assert.Equal("System Alerts", CStr(f.GridViewAlerts.GetRowCellValue(0, "Msg From")).Trim())

@@ -225,7 +225,9 @@ Namespace SqlServerStandIn
                 Dim e As Integer, a = Args(s, ms(k).Index + ms(k).Length, e)
                 If a.Count < 2 Then Continue For
                 Dim x = If(a.Count > 2, "tsql_style(" & a(1) & ", " & a(2) & ")", a(1))
-                s = s.Substring(0, ms(k).Index) & "CAST(" & x & " AS " & a(0) & ")" & s.Substring(Math.Min(e + 1, s.Length))
+                ' (a char with no length is 30 long there, 1 long in PostgreSQL)
+                Dim type = If(Regex.IsMatch(a(0), "^\s*n?char\s*$", Opt), "char(30)", a(0))
+                s = s.Substring(0, ms(k).Index) & "CAST(" & x & " AS " & type & ")" & s.Substring(Math.Min(e + 1, s.Length))
             Next
             ' types
             s = Regex.Replace(s, "\bn?varchar\s*\(\s*max\s*\)", "text", Opt)
