@@ -543,22 +543,6 @@ Public Class FinanceJobs
                 End Sub)
     End Sub
 
-    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
-    Private Sub Picking(ByVal stepToRun As Action)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            s.Boxes.Run(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
     ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
     ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
     ' New, Yes.
@@ -642,7 +626,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
-            Picking(Sub() b.PerformClick())
+            s.Picking(Sub() b.PerformClick())
         Next
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         Assert.Equal("You must Enter a Customer Ref before you can Save the Order.", s.Boxes.Said.Last())

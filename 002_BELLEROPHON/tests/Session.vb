@@ -42,6 +42,25 @@ Public MustInherit Class Session
         Return Main.xtcMain.SelectedTabPage
     End Function
 
+    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK); gives
+    ' what the boxes said meanwhile.
+    Public Function Picking(ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        Dim n = Boxes.Said.Count
+        t.Start()
+        Try
+            Boxes.Run(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+        Return Boxes.Said.Skip(n).ToList()
+    End Function
+
     ' The first control of type T on a tab page, searched through its children.
     Public Shared Function Find(Of T As Control)(ByVal parent As Control) As T
         For Each c As Control In parent.Controls

@@ -114,22 +114,6 @@ Public Class StockJobs
         Return found
     End Function
 
-    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK).
-    Private Function Picking(ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
-
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
@@ -495,8 +479,8 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
-        Picking(Sub() f.btSupFind.PerformClick())
-        Picking(Sub() f.btRecBy.PerformClick())
+        s.Picking(Sub() f.btSupFind.PerformClick())
+        s.Picking(Sub() f.btRecBy.PerformClick())
         Assert.Equal("Hinge Supplies", f.tbSup.Text)
         f.tbDispatch.Text = "DN-77"
         f.tbTime.Text = "09:30:00"
@@ -505,7 +489,7 @@ Public Class StockJobs
         s.Boxes.Run(Sub() note.Selected = True)
         Assert.Equal("Hinge Supplies", f.tbSup.Text)
         f.tbRelPo.Text = "6001"
-        Picking(Sub() f.btRelPo.PerformClick())
+        s.Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
         Assert.Equal("7980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
@@ -620,15 +604,15 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
         For Each name In {"Oak Shaker", "Walnut Slab"}
             f.txtRangeName.Text = name
-            Picking(Sub() f.btLUPriceGroup.PerformClick())
-            Picking(Sub() f.btLUCatType.PerformClick())
+            s.Picking(Sub() f.btLUPriceGroup.PerformClick())
+            s.Picking(Sub() f.btLUCatType.PerformClick())
             Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Saying(Sub() f.btAddRange.PerformClick()))
         Next
         Dim listed = f.lvRanges.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "Oak Shaker" OrElse i.Text = "Walnut Slab").ToList()
         Assert.Equal({"Oak Shaker", "Walnut Slab"}, listed.Select(Function(i) i.Text))
         Assert.All(listed, Sub(i) Assert.Equal({"0", "NOT REQUIRED"}, {i.SubItems(1).Text, i.SubItems(6).Text}))
         f.txtRangeName.Text = "Oak Shaker"
-        Picking(Sub() f.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() f.btLUPriceGroup.PerformClick())
         Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, Saying(Sub() f.btAddRange.PerformClick()))
         Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
