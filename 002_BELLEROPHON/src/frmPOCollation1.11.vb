@@ -364,7 +364,7 @@ Partial Public Class frmPOCollation1
 
 
 #Region "   Orders Grid Operations  "
-    Private Sub btnCollate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCollate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCollate.Click
         ' bMRP is used as a general stop flag for the checks below, not only for MRP orders.
         Dim bMRP As Boolean = False
         Dim bIsMRPOrder As Boolean = False  'At least 1 MRP Ticked

@@ -239,7 +239,7 @@ Partial Public Class frmPOCollation1
         pNotes.Visible = False
     End Sub
 
-    Private Sub btGeneratePO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btGeneratePO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGeneratePO.Click
         ' With no ticked summary lines the click does nothing.
         If lviewSummary.CheckedItems.Count > 0 Then
             If chkItemDelDate.Checked = True Then

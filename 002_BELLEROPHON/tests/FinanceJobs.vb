@@ -543,6 +543,51 @@ Public Class FinanceJobs
                 End Sub)
     End Sub
 
+    ' PO Collation, Show Single for the selected order: the bought-in part of its third line (a
+    ' cabinet built of a carcass kit of four legs, in their bills of materials) is collated against
+    ' the leg's supplier and ticked; with a delivery date requested, Generate PO (Yes) saves the
+    ' purchase order and its line.
+    <Fact>
+    Public Sub PoCollationGeneratesThePurchaseOrderForAnOrder()
+        EnterPurchasing()
+        EnterCustomer(939600, "Elm Homes")
+        Dim ord = EnterOrder(939610, 939600, 3)
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord, ord, 1, 1)
+        For Each part In {({"939620", "BASE900", "Base unit 900", "True"}), ({"939621", "KIT900", "Carcass kit 900", "True"}), ({"939622", "LEG100", "Cabinet leg", "False"})}
+            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", part(0), part(0), part(1), part(2), part(2), 930001, part(3))
+        Next
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939623, 939620, 939621, 1)
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939624, 939621, 939622, 4)
+        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939625, 939622, 930004, 3, 2)
+        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            939626, 934007, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, 934007, 930004, 939622, "True")
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            939613, ord, 939620, 1, 930004, 930005, 930006, 300, 250)
+        ' (the supplier's minimum order value, as its screen saves a filled-in box)
+        Sql("UPDATE s3SUPPLIERS SET sMINORDVALUE = ? WHERE SYSID = ?", "0", 934007)
+        Dim po As String = ""
+        AsBuyer(Sub()
+                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+                    s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
+                    Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+                    Dim n = s.Boxes.Said.Count
+                    s.Boxes.Run(Sub() f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939610").Selected = True)
+                    s.Boxes.Run(Sub() f.btnCollate.PerformClick())
+                    Assert.Equal({"Timber Co"}, f.lviewSummary.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                    s.Boxes.Run(Sub() f.chkItemDelDate.Checked = True)
+                    s.Boxes.Run(Sub() f.btGeneratePO.PerformClick())
+                    Dim said = s.Boxes.Said.Skip(n).ToList()
+                    Assert.Equal("The Requested Delivery Date for the PO will be after or on the same day as the Delivery Date of the Order. Continue with this?", said.First())
+                    Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
+                    po = said.Last().Split(" "c).Last()
+                End Sub)
+        Dim rs = Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY, s3POMAIN.pSUPPNAME, s3POMAIN.pSTATUS FROM s3POMAIN JOIN s3POLINE ON s3POLINE.pPONO = s3POMAIN.pPONO WHERE s3POMAIN.pPONO = ?", po)
+        Assert.Equal({"TC-L1", "4", "934007", "REQ"}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("True", CStr(Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
+    End Sub
+
     ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
     ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
     ' New, Yes.
