@@ -548,7 +548,7 @@ Public Class FinanceJobs
     ' the leg's supplier and ticked; with a delivery date requested, Generate PO (Yes) saves the
     ' purchase order and its line.
     <Fact>
-    Public Sub PoCollationGeneratesThePurchaseOrderForAnOrder()
+    Public Sub PoCollationGeneratesThePO()
         EnterPurchasing()
         EnterCustomer(939600, "Elm Homes")
         Dim ord = EnterOrder(939610, 939600, 3)
