@@ -538,6 +538,7 @@ Public Class FinanceJobs
                     s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
                     Assert.Empty(s.Boxes.Said.Skip(n))
                     Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())   ' (the tab may be open from before)
                     Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939510")
                     Assert.Equal({"Oak Homes", "Showroom"}, {2, 3}.Select(Function(i) item.SubItems(i).Text))
                 End Sub)
