@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports DevExpress.XtraNavBar
 Imports Xunit.Abstractions
 
 ' Jobs of the Analysis, Customer Services, HR & Training and I.T. groups (see ../shared/notes/jobs.md),
@@ -23,44 +22,12 @@ Public MustInherit Class AnalysisHrItSteps
         Return cmd.Execute()
     End Function
 
-    ' Runs a step as s.Boxes.Run does, also answering the program's error box (frmMsgBoxBigNew)
-    ' and keeping what it said.
-    Protected Sub Run(ByVal stepToRun As Action)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.OfType(Of frmMsgBoxBigNew)().Where(Function(x) x.Visible).ToList()
-                                   ' Xvfb has no window manager to activate a shown dialog, and the box
-                                   ' gives its buttons their answers only when activated.
-                                   If f.Button1.Tag Is Nothing Then Invoke(f, "OnActivated", EventArgs.Empty)
-                                   s.Boxes.Said.Add(f.Prompt)
-                                   f.Button1.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            s.Boxes.Run(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
-    ' Clicks a link of a group the trial hides: the group becomes the active one, as its header's
-    ' click makes it, and the link is clicked.
-    Protected Function Open(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        Dim g = s.Main.nbcMain.Groups.Cast(Of NavBarGroup)().Single(Function(x) x.Caption = group)
-        Dim link = g.ItemLinks.Cast(Of NavBarItemLink)().Single(Function(l) l.Caption = item)
-        s.Main.nbcMain.ActiveGroup = g
-        Dim onClicked = GetType(NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
-        Return s.Main.xtcMain.SelectedTabPage
-    End Function
-
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
     Protected Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = title).ToList()
             p.Dispose()
         Next
-        Dim page = Open(group, item)
+        Dim page = s.OpenBehindGate(group, item)
         Assert.Equal(title, page.Text)
         Return page
     End Function
@@ -74,13 +41,6 @@ Public MustInherit Class AnalysisHrItSteps
         End While
         m.Invoke(target, {e})
     End Sub
-
-    ' What the message boxes said while a step ran.
-    Protected Function Says(ByVal stepToRun As Action) As List(Of String)
-        Dim n = s.Boxes.Said.Count
-        Run(stepToRun)
-        Return s.Boxes.Said.Skip(n).ToList()
-    End Function
 
     ' Departments, customers, outlets and orders a test adds are taken out again when it ends: the
     ' other jobs' screens of the same session list every department and count every customer.
@@ -153,17 +113,17 @@ Public Class AnalysisHrItJobs
         Dim f = Session.Find(Of frmCustServMaint)(OpenFresh("Customer Services", "Log Maintenance", "Customer Services Log Maintenance"))
         For Each t In {"Telephone", "Letter"}
             f.txtAddComType.Text = t
-            Assert.Equal({"Add the New Communication Type?", "The New Communication Type was Added."}, Says(Sub() f.btnAddComType.PerformClick()))
+            Assert.Equal({"Add the New Communication Type?", "The New Communication Type was Added."}, s.Saying(Sub() f.btnAddComType.PerformClick()))
         Next
         Assert.Equal({"Letter", "Telephone"}, f.lboxCom.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
         f.txtAddComType.Text = "Letter"
-        Assert.Equal({"The Communication Type Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddComType.PerformClick()))
+        Assert.Equal({"The Communication Type Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddComType.PerformClick()))
         f.txtReqCode.Text = "FLT"
         f.txtAddReqType.Text = "Fault"
-        Assert.Equal({"Add the New Request Type?", "The New Request Type Was Added."}, Says(Sub() f.btnAddReqType.PerformClick()))
+        Assert.Equal({"Add the New Request Type?", "The New Request Type Was Added."}, s.Saying(Sub() f.btnAddReqType.PerformClick()))
         f.txtReqCode.Text = "FLT"
         f.txtAddReqType.Text = "Other fault"
-        Assert.Equal({"The Request Type Code/Description Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddReqType.PerformClick()))
+        Assert.Equal({"The Request Type Code/Description Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddReqType.PerformClick()))
         Assert.Equal({"FLT", "Fault"}, {f.lviewReqType.Items(0).SubItems(1).Text, f.lviewReqType.Items(0).SubItems(2).Text})
         Assert.Equal(1, f.lviewReqType.Items.Count)
     End Sub
@@ -175,14 +135,14 @@ Public Class AnalysisHrItJobs
         Dim f = Session.Find(Of frmITMaint)(OpenFresh("I.T.", "HelpDesk Maintenance", "I.T. HelpDesk Maintenance"))
         For Each t In {"PC", "SERVER"}
             f.txtAddSystemType.Text = t
-            Assert.Equal({"The New System Type Was Added."}, Says(Sub() f.btnAddSystemType.PerformClick()))
+            Assert.Equal({"The New System Type Was Added."}, s.Saying(Sub() f.btnAddSystemType.PerformClick()))
         Next
         f.txtAddSystemType.Text = "PC"
-        Assert.Equal({"The System Type Already Exists. Please Check and Re-Enter."}, Says(Sub() f.btnAddSystemType.PerformClick()))
+        Assert.Equal({"The System Type Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddSystemType.PerformClick()))
         f.txtAddAffectedSystem.Text = "ACCOUNTS"
-        Assert.Equal({"The New Affected System Was Added."}, Says(Sub() f.btnAddAffectedSystem.PerformClick()))
+        Assert.Equal({"The New Affected System Was Added."}, s.Saying(Sub() f.btnAddAffectedSystem.PerformClick()))
         f.txtAddTask.Text = "REBOOT"
-        Assert.Equal({"The New Task Was Added."}, Says(Sub() f.btnAddTask.PerformClick()))
+        Assert.Equal({"The New Task Was Added."}, s.Saying(Sub() f.btnAddTask.PerformClick()))
         Dim items = Function(l As ListBox) l.Items.Cast(Of Object)().Select(Function(o) CStr(o).Trim()).ToList()
         Dim types = items(f.lboxSystemType)
         Assert.Equal(1, types.Where(Function(i) i = "PC").Count())
@@ -200,16 +160,16 @@ Public Class AnalysisHrItJobs
         AddCustomer(921003, 501, "Bloggs Kitchens")
         AddStaff(921004, "Carol", "Service", 1, True, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
-        Assert.Equal({"Start a New Job?"}, Says(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
+        Assert.Equal({"Start a New Job?"}, s.Saying(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
         Dim jobNo = f.txtJobNo.Text
-        Assert.Equal({"You must choose a Customer for the Job."}, Says(Sub() f.btnSave.PerformClick()))
+        Assert.Equal({"You must choose a Customer for the Job."}, s.Saying(Sub() f.btnSave.PerformClick()))
         f.txtCustNo.Text = "501"
         f.cboxComType.Text = "Telephone"
         f.cboxReqType.Text = "Breakage"
         f.cboxPriority.Text = "HIGH"
         f.cboxGivenTo.Text = "Carol Service"
         f.txtNotes.Text = "Door hinge broken"
-        Dim said = Says(Sub() f.btnSave.PerformClick())
+        Dim said = s.Saying(Sub() f.btnSave.PerformClick())
         Assert.Equal("The Job has been Saved.", said.First())
         Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
         Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -226,7 +186,7 @@ Public Class AnalysisHrItJobs
         AddCustomer(921013, 502, "Smith Joinery")
         AddStaff(921014, "Nora", "Nologin", 1, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
-        Run(Sub() f.btnStartNew.PerformClick())
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
         Dim jobNo = CInt(f.txtJobNo.Text)
         f.txtCustNo.Text = "502"
         f.cboxComType.Text = "E-mail"
@@ -235,7 +195,7 @@ Public Class AnalysisHrItJobs
         f.cboxGivenTo.Text = "Nora Nologin"
         f.txtNotes.Text = "Wrong colour"
         Assert.Equal({"The Job has been Saved.", "Could not send Assignment Email as the person the job has been Assigned to has no Email Address setup.", "The Assignment Email was sent."},
-                     Says(Sub() f.btnSave.PerformClick()))
+                     s.Saying(Sub() f.btnSave.PerformClick()))
         Assert.Equal("921014", CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
     End Sub
 
@@ -249,11 +209,11 @@ Public Class AnalysisHrItJobs
         Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
         Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
         Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
-        Run(Sub() f.btnNew.PerformClick())
-        Assert.Equal({"There is a blank box on the form. Please check and re-enter"}, Says(Sub() f.btnSave.PerformClick()))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        Assert.Equal({"There is a blank box on the form. Please check and re-enter"}, s.Saying(Sub() f.btnSave.PerformClick()))
         Dim pick = Sub(c As ComboBox, text As String)
-                       Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
-                       Run(Sub() c.SelectedIndex = c.Items.IndexOf(text))
+                       s.Boxes.Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
+                       s.Boxes.Run(Sub() c.SelectedIndex = c.Items.IndexOf(text))
                    End Sub
         pick(f.cboxRequestFrom, "IAN TECH")
         pick(f.cboxSystemType, "LAPTOP")
@@ -263,7 +223,7 @@ Public Class AnalysisHrItJobs
         pick(f.cboxGivenTo, "IAN TECH")
         f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REINSTALL"), True)
         f.txtNotes.Text = "Will not boot"
-        Dim said = Says(Sub() f.btnSave.PerformClick())
+        Dim said = s.Saying(Sub() f.btnSave.PerformClick())
         Dim rs = Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
         Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
         Assert.Equal("Job No " & CStr(rs.Fields(0).Value) & " was Saved.", said(1))
@@ -275,7 +235,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub HelpDeskRatesAJobsPriority()
         Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
-        Run(Sub() f.btnNew.PerformClick())
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
         Dim rated As String() = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -289,7 +249,7 @@ Public Class AnalysisHrItJobs
                            End Sub
         t.Start()
         Try
-            Run(Sub() f.btnPriority.PerformClick())
+            s.Boxes.Run(Sub() f.btnPriority.PerformClick())
         Finally
             t.Stop()
         End Try
@@ -306,7 +266,7 @@ Public Class AnalysisHrItJobs
         AddCall(930003, 930002, "OPEN", due)
         AddCall(930004, 930002, "COMPLETED", due)
         Dim f = Session.Find(Of frmCustServManage)(OpenFresh("Customer Services", "Log Management", "Customer Services Log Management"))
-        Assert.Empty(Says(Sub() f.btnThisMonth.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnThisMonth.PerformClick()))
         Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "SALLY OFFICE")
         Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
     End Sub
@@ -323,7 +283,7 @@ Public Class AnalysisHrItJobs
                 "VALUES (?, '09:00', ?, 1, 1, ?, 1, 1, 940002, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = ?), 1, 1, ?, '09:00')", j(0), due, due, j(1), due)
         Next
         Dim f = Session.Find(Of frmITmanage)(OpenFresh("I.T.", "HelpDesk Management", "I.T. HelpDesk Management"))
-        Assert.Empty(Says(Sub() f.btnThisMonth.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnThisMonth.PerformClick()))
         Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "TINA SUPPORT")
         Assert.Equal({"002", "001", "001"}, {row.SubItems(2).Text, row.SubItems(3).Text, row.SubItems(4).Text})
     End Sub
@@ -338,7 +298,7 @@ Public Class AnalysisHrItJobs
         Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
             "VALUES (?, '09:00', ?, 1, 922001, 1, ?, 2, 2, 1, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = 'OPEN'), 1, 1, ?, '09:00')", 922002, due, due, due)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-        Assert.Empty(Says(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
+        Assert.Empty(s.Saying(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
         Dim f = Session.Find(Of frmITSched)(page)
         Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
         Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
@@ -358,7 +318,7 @@ Public Class AnalysisHrItJobs
                 "VALUES (?, ?, ?, 921022, 921021, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, 1, ?, 1, 1)", j(0), j(0), due, j(1), due, due)
         Next
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-        Assert.Empty(Says(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
+        Assert.Empty(s.Saying(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
         Dim f = Session.Find(Of frmCustServSched)(page)
         Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "921023")
         Assert.Equal({"Green Homes", "Installation", "HIGH"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
@@ -376,14 +336,14 @@ Public Class AnalysisHrItJobs
         Insert("s3ORDERS", "SYSID, ORDDATE, SALESOUTLET", 923003, Today.ToString("MM/dd/yyyy"), 923001)
         Insert("s3ORDERINFO", "SYSID, sORDERID", 923004, 923003)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-        Assert.Empty(Says(Sub() page = Open("Analysis", "Sales Analysis")))
+        Assert.Empty(s.Saying(Sub() page = s.OpenBehindGate("Analysis", "Sales Analysis")))
         Dim f = Session.Find(Of frmSalesAnalysis)(page)
         Dim outlets = f.lvSalesOutlets.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToList()
         Assert.Contains("North Shop", outlets)
         Assert.Contains("South Shop", outlets)
         f.cbData.Checked = True
         f.cbYear.Text = Today.Year.ToString()
-        Assert.Empty(Says(Sub() f.btRefresh.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btRefresh.PerformClick()))
         Dim rows = DirectCast(f.dgvData.DataSource, DataSet).Tables(f.dgvData.DataMember).Rows.Cast(Of DataRow)().ToList()
         Assert.Equal(Enumerable.Range(1, 12).Select(Function(m) If(m = Today.Month, "1", "0")), rows.Select(Function(r) CStr(r("ORDERS0"))))
         Assert.All(rows, Sub(r) Assert.Equal(Today.Year.ToString(), CStr(r("pYEAR"))))
@@ -404,7 +364,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub GeographicalAnalysisOpens()
         ' (the program keeps this tab for the session: once closed it does not open again)
-        Dim page = Open("Analysis", "Geographical Analysis")
+        Dim page = s.OpenBehindGate("Analysis", "Geographical Analysis")
         Assert.Equal("Geographical Analysis", page.Text)
         Dim f = Session.Find(Of frmMapAnal)(page)
         Assert.NotNull(f)
@@ -422,18 +382,18 @@ Public Class AnalysisHrItJobs
             970101, 970100, "SID", "Sid", "Seller", 1, "RETAIL", "True", "True", "False", "")
         Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
         Assert.Equal(Today.Year.ToString(), f.cbFinYear.Text)
-        Assert.Equal({"You need to enter a target name"}, Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Equal({"You need to enter a target name"}, s.Saying(Sub() f.SimpleButton1.PerformClick()))
         f.txtTarName.Text = "Spring push"
         f.TextEdit1.Text = "1000"
-        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
         Assert.Equal({" "}.Concat(Enumerable.Range(1, 12).Select(Function(i) "Period " & i)).Concat({"Total"}),
                      f.gridViewPeriods.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) c.FieldName))
-        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
-        Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
         Assert.Equal({"100", "1000"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
-        Run(Sub() f.cbType.Text = "Individual")
-        Run(Sub() f.cbSub.Text = "Sid Seller")
-        Assert.Empty(Says(Sub() f.SimpleButton2.PerformClick()))
+        s.Boxes.Run(Sub() f.cbType.Text = "Individual")
+        s.Boxes.Run(Sub() f.cbSub.Text = "Sid Seller")
+        Assert.Empty(s.Saying(Sub() f.SimpleButton2.PerformClick()))
         Dim rs = Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
         Dim rows As New List(Of String)
         Do While Not rs.EOF
@@ -463,11 +423,11 @@ Public Class AnalysisHrItJobs
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
             p.Dispose()
         Next
-        Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-        Run(Sub() m.bbiReportAdmin.PerformClick())
+        s.Boxes.Run(Sub() m.bbiReportAdmin.PerformClick())
         Dim a = Session.Find(Of frmIntakeAnalysisAdmin)(m.xtcSystem.SelectedTabPage)
-        Dim click = Function(b As Control) Says(Sub() Invoke(b, "OnClick", EventArgs.Empty))
+        Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
         a.cbDivision.SelectedItem = "Intake"
         a.cbGrouping.SelectedItem = "Customer Type"
         a.lbCustTypes.SetItemChecked(0, True)
@@ -481,10 +441,10 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"[Doors]"}, click(a.btnAdd))
         Assert.Equal({"SQL successfully generated for intake reports."}, click(a.SimpleButton4))
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-        Run(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis"))
+        s.Boxes.Run(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis"))
         Dim f = Session.Find(Of frmIntakeAnalysis)(page)
-        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
-        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
         Dim division = Session.Find(Of ucAnalCont)(f)
         Assert.Equal("Intake Division", division.LabelControl1.Text)
         Assert.Equal({"Trade", "5.00"}, {CStr(division.GridView1.GetRowCellValue(0, division.GridView1.Columns(0))), CStr(division.GridView1.GetRowCellValue(0, "Units"))})
@@ -499,17 +459,17 @@ Public Class AnalysisHrItJobs
     Public Sub IntakeAnalysisOpensOnTheCurrentPeriod()
         AddPeriods("agACCOUNTPERIODS", 980000)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
-        Assert.Empty(Says(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
+        Assert.Empty(s.Saying(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
         Dim f = Session.Find(Of frmIntakeAnalysis)(page)
         Dim m = Today.Month.ToString()
         Assert.Equal({Today.Year.ToString(), m, m}, {f.cbFinYear.Text, f.cbPerFrom.Text, f.cbPerTo.Text})
         Dim first = New Date(Today.Year, Today.Month, 1)
         Dim dates = "Dates: " & first.ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy")
         Assert.Equal(dates & vbCrLf & "LY Dates: " & first.AddYears(-1).ToString("dd/MM/yyyy") & " to " & first.AddMonths(1).AddDays(-1).AddYears(-1).ToString("dd/MM/yyyy"), f.LabelControl4.Text.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
-        Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
-        Assert.Empty(Says(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.XtraTabControl1.SelectedTabPage = f.XtraTabPage1)
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
         Assert.Equal("0", f.txtGrandTotFin.Text)
-        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() Run(Sub() f.SimpleButton2.PerformClick()))
+        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() s.Boxes.Run(Sub() f.SimpleButton2.PerformClick()))
         Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(If(ex.InnerException, ex))
     End Sub
 
@@ -528,12 +488,12 @@ Public Class HrJobs
     ' The staff screen's calendar, as HR's Staff button shows it: its staff list page chosen and the
     ' list filled afresh (Clear), with what the earlier jobs added.
     Private Function StaffList(ByRef staff As frmHRStaff) As frmHRCalendar
-        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
-        Run(Sub() hr.barbttnStaff.PerformClick())
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnStaff.PerformClick())
         staff = Session.Find(Of frmHRStaff)(hr)
         staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
         Dim cal = Session.Find(Of frmHRCalendar)(staff)
-        Assert.Empty(Says(Sub() cal.bttnClear.PerformClick()))
+        Assert.Empty(s.Saying(Sub() cal.bttnClear.PerformClick()))
         Return cal
     End Function
 
@@ -549,9 +509,9 @@ Public Class HrJobs
     Public Sub HROpensItsScreens()
         AddStaff(950001, "Harriet", "Resources", 1, False)
         ' (the program keeps this tab for the session: once closed it does not open again)
-        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
-            Assert.Empty(Says(Sub() b.PerformClick()))
+            Assert.Empty(s.Saying(Sub() b.PerformClick()))
         Next
         ' (each page once, whichever job of this class opened it first)
         Dim pages = hr.tbMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(t) t.Text).ToList()
@@ -562,7 +522,7 @@ Public Class HrJobs
         Dim sched = Session.Find(Of frmHRSched)(hr)
         For Each pg In sched.tabSchedMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(sched.tabSchedTraining.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToList()
             Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
-            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+            Assert.Empty(s.Saying(Sub() tc.SelectedTabPage = pg))
         Next
     End Sub
 
@@ -577,16 +537,16 @@ Public Class HrJobs
         Dim cal = StaffList(staff)
         Assert.True(cal.Visible)
         Choose(cal, "Vera Viewer")
-        Assert.Empty(Says(Sub() cal.bttnStaffView.PerformClick()))
+        Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
         Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
         Assert.Equal("VERA", Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage).myStaffID)
         Dim list = cal.gridStaff.Controls.OfType(Of DataGridView)().First()
         Choose(cal, "Dan Double")
-        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Empty(s.Saying(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
         Assert.Equal("Dan Double", staff.tabStaff.SelectedTabPage.Text)
         Choose(cal, "Vera Viewer")
         Dim pages = staff.tabStaff.TabPages.Count
-        Assert.Empty(Says(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Empty(s.Saying(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
         Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
         Assert.Equal(pages, staff.tabStaff.TabPages.Count)
     End Sub
@@ -600,13 +560,13 @@ Public Class HrJobs
         Dim staff As frmHRStaff = Nothing
         Dim cal = StaffList(staff)
         Choose(cal, "Fay Finger")
-        Run(Sub() cal.bttnStaffView.PerformClick())
+        s.Boxes.Run(Sub() cal.bttnStaffView.PerformClick())
         Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
-        Run(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageClockIn)
-        Assert.Empty(Says(Sub() d.bttnInsert.PerformClick()))
+        s.Boxes.Run(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageClockIn)
+        Assert.Empty(s.Saying(Sub() d.bttnInsert.PerformClick()))
         Assert.Equal("Save Print To Selected Finger", d.bttnInsert.Text)
         d.gridviewPrint.FocusedRowHandle = 0
-        Assert.Equal({"There was an Error Saving the File."}, Says(Sub() d.bttnInsert.PerformClick()))
+        Assert.Equal({"There was an Error Saving the File."}, s.Saying(Sub() d.bttnInsert.PerformClick()))
         Assert.Equal("New Print", d.bttnInsert.Text)
         Assert.False(d.bttnCancelPrint.Visible)
         Assert.True(IsDBNull(d.gridviewPrint.GetRowCellValue(0, "Print")))
@@ -621,16 +581,16 @@ Public Class HrJobs
         Sql("INSERT INTO agHRTRAININGCOURSES (SYSHRTRAININGCOURSES, iLEVELS, sCOURSENAME, sDESC, iDAYS, iHOURS, iMINS) VALUES (?, ?, ?, ?, ?, ?, ?)", 950101, 1, "First Aid", "Basic first aid", 1, 0, 0)
         Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sNOTES, sAUTHORISEDBY, sNAME, bPAYED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             950102, "-1", "12/26/" & Today.Year & " 09:00:00", "12/26/" & Today.Year & " 17:00:00", "Holiday", "Office closed", "ADMIN", "Boxing Day", "True")
-        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
-        Run(Sub() hr.barbttnSched.PerformClick())
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnSched.PerformClick())
         Dim sched = Session.Find(Of frmHRSched)(hr)
         Dim names = Function(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String) Enumerable.Range(0, v.RowCount).Select(Function(r) CStr(v.GetRowCellValue(r, col))).ToList()
         For Each pg In {sched.tabpageTraining, sched.tabpagePlans, sched.tabpageCourses}
             Dim tc = DirectCast(pg.Parent, DevExpress.XtraTab.XtraTabControl)
-            Assert.Empty(Says(Sub() tc.SelectedTabPage = pg))
+            Assert.Empty(s.Saying(Sub() tc.SelectedTabPage = pg))
         Next
         Assert.Contains("First Aid", names(sched.gridviewSchedCourses, "Course Name"))
-        Assert.Empty(Says(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
+        Assert.Empty(s.Saying(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
         Assert.Contains("Boxing Day", names(sched.gridviewDates, "Name"))
     End Sub
 
@@ -639,8 +599,8 @@ Public Class HrJobs
     <Fact>
     Public Sub TimeAndAttendanceOpens()
         ' (the program keeps this tab for the session: once closed it does not open again)
-        Dim hr = Session.Find(Of frmHRMain)(Open("HR & Training", "HR"))
-        Assert.Empty(Says(Sub() hr.barbttnTimeAndAttendance.PerformClick()))
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        Assert.Empty(s.Saying(Sub() hr.barbttnTimeAndAttendance.PerformClick()))
         Assert.IsType(Of frmHRTimeAndAttendance)(hr.tbMain.SelectedTabPage.Controls(0))
     End Sub
 

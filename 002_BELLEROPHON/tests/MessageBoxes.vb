@@ -38,6 +38,9 @@ Public Class MessageBoxes
                 box.Button1.PerformClick()
             ElseIf TypeOf f Is frmMsgBoxBigNew Then
                 Dim box = DirectCast(f, frmMsgBoxBigNew)
+                ' Xvfb has no window manager to activate a shown dialog, and this box gives its
+                ' buttons their answers only when activated.
+                If box.Button1.Tag Is Nothing Then GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
                 Said.Add(box.Prompt)
                 If answer = 2 AndAlso box.Button2.Visible Then box.Button2.PerformClick() Else box.Button1.PerformClick()
             ElseIf TypeOf f Is frmMsgBoxOKNew Then

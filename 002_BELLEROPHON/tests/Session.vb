@@ -51,13 +51,18 @@ Public MustInherit Class Session
                                    d.btOk.PerformClick()
                                Next
                            End Sub
-        Dim n = Boxes.Said.Count
         t.Start()
         Try
-            Boxes.Run(stepToRun)
+            Return Saying(stepToRun)
         Finally
             t.Stop()
         End Try
+    End Function
+
+    ' What the boxes said while a step ran.
+    Public Function Saying(ByVal stepToRun As Action) As List(Of String)
+        Dim n = Boxes.Said.Count
+        Boxes.Run(stepToRun)
         Return Boxes.Said.Skip(n).ToList()
     End Function
 

@@ -47,7 +47,7 @@ Public Class StockJobs
     Private Function Click(ByVal b As Button) As List(Of String)
         Reveal(b)
         Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return Saying(Sub() b.PerformClick())
+        Return s.Saying(Sub() b.PerformClick())
     End Function
 
     ' A user's click on a check box of the program (the box inside the editor).
@@ -99,7 +99,7 @@ Public Class StockJobs
                            End Sub
         t.Start()
         Try
-            Return Saying(stepToRun)
+            Return s.Saying(stepToRun)
         Finally
             t.Stop()
         End Try
@@ -118,24 +118,17 @@ Public Class StockJobs
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
-    ' What the boxes said while a step ran.
-    Private Function Saying(ByVal stepToRun As Action) As List(Of String)
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(stepToRun)
-        Return s.Boxes.Said.Skip(n).ToList()
-    End Function
-
     ' Stock Types adds a type to its grid and refuses a second one of the same code.
     <Fact>
     Public Sub StockTypesAddsATypeAndRefusesADuplicate()
         Dim f = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
         f.txtCode.Text = "BOARD"
         f.txtDesc.Text = "Boards"
-        Assert.Empty(Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnAddNew.PerformClick()))
         Assert.Equal("Boards", Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
         Assert.Contains("BOARD", Enumerable.Range(0, f.GridViewStockTypes.RowCount).Select(Function(i) CStr(f.GridViewStockTypes.GetRowCellValue(i, "Type Code"))))
         f.txtDesc.Text = "Boards again"
-        Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
     ' Colours saves a new colour after asking and wants every field filled.
@@ -146,10 +139,10 @@ Public Class StockJobs
         f.tbCode.Text = "BEE"
         f.tbDescription.Text = "Light beech"
         f.ChkAvailable.Checked = True
-        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, Saying(Sub() f.btAdd.PerformClick()))
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() f.btAdd.PerformClick()))
         Assert.Equal("BEE", Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
         f.tbColourName.Text = "Walnut"
-        Assert.Equal({"Make sure all fields are filled corectly."}, Saying(Sub() f.btAdd.PerformClick()))
+        Assert.Equal({"Make sure all fields are filled corectly."}, s.Saying(Sub() f.btAdd.PerformClick()))
     End Sub
 
     ' Locations adds a location to its list; a blank Bay is refused.
@@ -161,11 +154,11 @@ Public Class StockJobs
         f.tbRack.Text = "1"
         f.tbBay.Text = "1"
         Dim before = f.gvLocs.RowCount
-        Assert.Empty(Saying(Sub() f.btnAddLoc.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnAddLoc.PerformClick()))
         Assert.Equal(before + 1, f.gvLocs.RowCount)
         Assert.Equal((before + 1).ToString & " locations", f.lblLocCount.Text)
         f.tbBay.Text = ""
-        Assert.Equal({"The Bay value cannot be blank."}, Saying(Sub() f.btnAddLoc.PerformClick()))
+        Assert.Equal({"The Bay value cannot be blank."}, s.Saying(Sub() f.btnAddLoc.PerformClick()))
     End Sub
 
     ' Suppliers saves a new supplier after asking and shows it; a second one of the same code is refused.
@@ -176,11 +169,11 @@ Public Class StockJobs
         f.txtSuppName.Text = "Timber Co"
         f.txtSuppCode.Text = "TIM01"
         f.txtAdd1.Text = "1 Mill Lane"
-        Assert.Equal({"Save the New Supplier Details?"}, Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
         Assert.Equal("Timber Co", Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
         Assert.Equal("TIM01", f.lblSUPPCODE.Text)
         Assert.Equal(CStr(s.Main.UserId), Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
-        Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, Saying(Sub() f.btnAddNew.PerformClick()))
+        Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
     ' Stock Records adds two items by code, finds the first by its code, amends its description and
@@ -242,7 +235,7 @@ Public Class StockJobs
                            End Sub
         t.Start()
         Try
-            Return Saying(stepToRun)
+            Return s.Saying(stepToRun)
         Finally
             t.Stop()
         End Try
@@ -335,11 +328,11 @@ Public Class StockJobs
         Tick(f.chkboxShowLocsForItem)
         f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = "BINSHELF1")
         f.txtQty.Value = 5
-        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("5", f.txtCurr.Text)
         Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
         f.txtQty.Value = -2
-        Assert.Empty(Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
         Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
         Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
@@ -364,7 +357,7 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
         f.rdSearchBy.SelectedIndex = 3
         f.txtSearch.Text = "ADMIN"
-        Assert.Empty(Saying(Sub() f.btnReloadGrid.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
         Dim rows = Enumerable.Range(0, f.GridViewTrans.RowCount).Where(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "PRODUCT CODE")) = "RAIL1").
             Select(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "MoveType")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Qty")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Range")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "CurrQtyAfter"))).OrderBy(Function(x) x).ToList()
         Assert.Equal({"BOOK IN 7 Modern 7", "BOOK OUT -4 Modern 3"}, rows)
@@ -385,22 +378,22 @@ Public Class StockJobs
         Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
         Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
-        Assert.Equal({"Please fill in required data"}, Saying(Sub() f.btList.PerformClick()))
+        Assert.Equal({"Please fill in required data"}, s.Saying(Sub() f.btList.PerformClick()))
         f.tbName.Text = "Yard count"
         f.cbTakeType.SelectedItem = "Stock"
         f.cbLocations.SelectedItem = "YARD"
-        Assert.Empty(Saying(Sub() f.btList.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btList.PerformClick()))
         Assert.Equal(1, f.dgvStockList.Rows.Count)
-        Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, Saying(Sub() f.bPublish.PerformClick()))
+        Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, s.Saying(Sub() f.bPublish.PerformClick()))
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
         s.Boxes.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbLoadName, {EventArgs.Empty}))
         f.tbLoadName.SelectedItem = "Yard count"
-        Assert.Empty(Saying(Sub() f.btLoad.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btLoad.PerformClick()))
         Dim row = f.dgvStockList.Rows(0)
         Assert.Equal("PLINTH1", CStr(row.Cells("Our Code").Value))
         row.Cells(7).Value = 3
-        Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, Saying(Sub() f.btUpdate.PerformClick()))
+        Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, s.Saying(Sub() f.btUpdate.PerformClick()))
         Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 7950006))
         Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 7950005))
     End Sub
@@ -413,7 +406,7 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
         Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
         notRequired.Checked = False
-        Assert.Equal({"You must at least tick one Catalogue Type."}, Saying(Sub() f.btnExports.PerformClick()))
+        Assert.Equal({"You must at least tick one Catalogue Type."}, s.Saying(Sub() f.btnExports.PerformClick()))
         notRequired.Checked = True
         ' every published item: not only those in the guide, of any room
         f.cboxAvail.Checked = False
@@ -447,10 +440,10 @@ Public Class StockJobs
             "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
         Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
-        Assert.Equal({"You haven't selected a Stock File to Import."}, Saying(Sub() f.btnAddProds.PerformClick()))
+        Assert.Equal({"You haven't selected a Stock File to Import."}, s.Saying(Sub() f.btnAddProds.PerformClick()))
         WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
         Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
-        Dim said = Saying(Sub() f.btnAddProds.PerformClick())
+        Dim said = s.Saying(Sub() f.btnAddProds.PerformClick())
         Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
         Assert.Contains("Codes Added: 1", said.Last())
         Assert.Contains("Codes Skipped: 1", said.Last())
@@ -477,20 +470,20 @@ Public Class StockJobs
         Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
 
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
-        Assert.Equal({"Please fill in all the fields"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
         s.Picking(Sub() f.btSupFind.PerformClick())
         s.Picking(Sub() f.btRecBy.PerformClick())
         Assert.Equal("Hinge Supplies", f.tbSup.Text)
         f.tbDispatch.Text = "DN-77"
         f.tbTime.Text = "09:30:00"
-        Assert.Equal({"Created Note"}, Saying(Sub() f.btnNewPO.PerformClick()))
+        Assert.Equal({"Created Note"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
         Dim note = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "DN-77")
         s.Boxes.Run(Sub() note.Selected = True)
         Assert.Equal("Hinge Supplies", f.tbSup.Text)
         f.tbRelPo.Text = "6001"
         s.Picking(Sub() f.btRelPo.PerformClick())
-        Assert.Equal({"Created link"}, Saying(Sub() f.btAddPo.PerformClick()))
+        Assert.Equal({"Created link"}, s.Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
         Assert.Equal("7980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
@@ -523,7 +516,7 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
         f.txtStockSearch.Text = "PANEL9"
         Dim value = Function()
-                        Assert.Empty(Saying(Sub() f.btnRefreshView.PerformClick()))
+                        Assert.Empty(s.Saying(Sub() f.btnRefreshView.PerformClick()))
                         Dim v = f.GridViewValues
                         Assert.Equal(1, v.RowCount)
                         Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
@@ -532,7 +525,7 @@ Public Class StockJobs
         Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
         Assert.Equal("Panel|40|", value())
         f.txtStockSearch.Text = "NOSUCH"
-        Assert.Equal({"Can't find stock item NOSUCH"}, Saying(Sub() f.btnRefreshView.PerformClick()))
+        Assert.Equal({"Can't find stock item NOSUCH"}, s.Saying(Sub() f.btnRefreshView.PerformClick()))
     End Sub
 
     ' Expected/Overdue Deliveries shows, on the day a purchase order is due, its supplier with the
@@ -556,10 +549,10 @@ Public Class StockJobs
     Public Sub RouteMaintenanceAddsARouteType()
         DefaultMachineGroup(7986001, "Cutting")
         Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
-        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.BtnAdd.PerformClick()))
+        Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
         f.ChkX.Checked = True
-        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
+        Dim said = s.Saying(Sub() f.BtnAdd.PerformClick())
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
@@ -576,9 +569,9 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
-        Assert.Empty(Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
         Assert.Contains("Trade counter", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
-        Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
     End Sub
 
     ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
@@ -589,9 +582,9 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
         f.tbRoute.Text = "Edge band"
         f.tbCode.Text = "EB1"
-        Assert.Equal({"Please fill in all fields"}, Saying(Sub() f.btAddColourSelection.PerformClick()))
+        Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.btAddColourSelection.PerformClick()))
         f.tbCost.Text = "2.5"
-        Assert.Empty(Saying(Sub() f.btAddColourSelection.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
         Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
@@ -606,14 +599,14 @@ Public Class StockJobs
             f.txtRangeName.Text = name
             s.Picking(Sub() f.btLUPriceGroup.PerformClick())
             s.Picking(Sub() f.btLUCatType.PerformClick())
-            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Saying(Sub() f.btAddRange.PerformClick()))
+            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() f.btAddRange.PerformClick()))
         Next
         Dim listed = f.lvRanges.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "Oak Shaker" OrElse i.Text = "Walnut Slab").ToList()
         Assert.Equal({"Oak Shaker", "Walnut Slab"}, listed.Select(Function(i) i.Text))
         Assert.All(listed, Sub(i) Assert.Equal({"0", "NOT REQUIRED"}, {i.SubItems(1).Text, i.SubItems(6).Text}))
         f.txtRangeName.Text = "Oak Shaker"
         s.Picking(Sub() f.btLUPriceGroup.PerformClick())
-        Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, Saying(Sub() f.btAddRange.PerformClick()))
+        Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, s.Saying(Sub() f.btAddRange.PerformClick()))
         Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
 
@@ -625,7 +618,7 @@ Public Class StockJobs
         f.TxtRouteName.Text = "Hinge bore"
         f.TxtCode.Text = "HB1"
         f.TxtCost.Text = "1.5"
-        Dim said = Saying(Sub() f.BtnAdd.PerformClick())
+        Dim said = s.Saying(Sub() f.BtnAdd.PerformClick())
         Assert.Empty(said)
         Dim v = f.GvRoutes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
@@ -653,7 +646,7 @@ Public Class StockJobs
         For Each c In {f.cbUseSuppID, f.cbDesc, f.cbRetail, f.cbComm, f.cbList}
             c.Checked = True
         Next
-        Dim said = Saying(Sub() f.Button2.PerformClick())
+        Dim said = s.Saying(Sub() f.Button2.PerformClick())
         Assert.Equal("Are you Sure you want to Update the Supplier Information?", said.First())
         ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
         ' reads, ends the run with the program's "Problem with update", as it would on Windows)
@@ -671,7 +664,7 @@ Public Class StockJobs
         StockItemWithARange(7987000, "LEG4", "Chrome")
         Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
         Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
-        Dim said = Saying(Sub() f.Button1.PerformClick())
+        Dim said = s.Saying(Sub() f.Button1.PerformClick())
         Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)
         Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
         Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)))
