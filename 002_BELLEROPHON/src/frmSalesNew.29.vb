@@ -16,7 +16,7 @@ Partial Public Class frmSalesNew
     ''' is the one status that runs checks, picks a delivery date and books a route. Every other
     ''' status writes its changes at once, with no confirmation step.
     ''' </summary>
-    Private Sub btnLUOrderStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnLUOrderStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLUOrderStatus.Click
 
         Dim myDatery As Date
         Dim iID As Long

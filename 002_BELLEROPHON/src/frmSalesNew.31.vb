@@ -57,7 +57,7 @@ Partial Public Class frmSalesNew
 
     End Sub
 
-    Private Sub btnLUOrderProgress_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub btnLUOrderProgress_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnLUOrderProgress.Click
         Dim iDum As Long
         Dim sOldOrdProg As String
 

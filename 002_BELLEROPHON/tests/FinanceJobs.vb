@@ -175,7 +175,8 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
@@ -630,16 +631,15 @@ Public Class FinanceJobs
         Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
     End Sub
 
-    ' Sales Orders > New Order > Start New: the customer added in Customers is found and used for
-    ' the invoice and the delivery; the order information is picked (a save without the customer's
-    ' reference is refused), then two stock items are added. The order is listed, and once live and
-    ' despatched Invoices lists it and shows its invoice.
-    <Fact>
-    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
-        NewCustomer("Hart Homes")
-        ' (as Ranges, Colours, Stock Records and Sales Order Maint. save them: the range available, in a
-        ' catalogue, with its default colour; a handing for undrilled items; each item published for
-        ' kitchens, in the colour, priced in the range; the order levels 2 and 4 to 7; the user sells)
+    ' What selling needs besides the customer, as Ranges, Colours, Stock Records and Sales Order
+    ' Maint. save it: the range available, in a catalogue, with its default colour; a handing for
+    ' undrilled items; each item published for kitchens, in the colour, priced 100 in the range; the
+    ' order levels 2 and 4 to 7 (the charge type an invoiced one); the user sells.
+    Private Shared selling As Boolean
+    Private Sub EnterSelling()
+        EnterStock()
+        If selling Then Return
+        selling = True
         Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
         Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
         Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
@@ -652,21 +652,28 @@ Public Class FinanceJobs
             Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, 100, 50)
         Next
         For Each level In {"2", "4", "5", "6", "7"}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, "STANDARD")
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
         Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+    End Sub
+
+    ' Sales Orders > New Order > Start New: the customer (added in Customers) found and used for the
+    ' invoice and the delivery; the order information picked and saved with the customer's reference
+    ' (for collection when asked); then two stock items added, 2 BASE600 and 1 WALL500, each typed
+    ' and the box left, undrilled. Gives the order screen.
+    Private Function KeyOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal collection As Boolean = False) As frmSalesNew
+        EnterSelling()
         Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
         s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
-        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
-        f.txtCustRefNo.Text = "Hart"
+        f.txtCustRefNo.Text = customer
         s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
         f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
         s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
-        f.txtCustRefDel.Text = "Hart"
+        f.txtCustRefDel.Text = customer
         s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
         f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
@@ -674,9 +681,8 @@ Public Class FinanceJobs
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
             s.Picking(Sub() b.PerformClick())
         Next
-        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
-        Assert.Equal("You must Enter a Customer Ref before you can Save the Order.", s.Boxes.Said.Last())
-        f.txtCustRef.Text = "Kitchen 1"
+        f.txtCustRef.Text = custRef
+        f.chkCollection.Checked = collection
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
         For Each code In {"BASE600", "WALL500"}
@@ -687,8 +693,101 @@ Public Class FinanceJobs
             f.cboxItemHanding.SelectedItem = "U"
             s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
         Next
+        Return f
+    End Function
+
+    ' Runs a step that opens the program's list pickers one after another, and in each takes the
+    ' row of the next text given (OK); gives what the boxes said meanwhile.
+    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
+        Dim picked As New List(Of frmPicker)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
+                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   picked.Add(d)
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
+    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF (a new route is for every
+    ' order type); Route Schedules schedules it weekly on that day's weekday for that one week; Add
+    ' Van adds a van of 20 units; Assign Vans puts the van on the scheduled route. The post codes'
+    ' grid references come with the post code list, and the van size with the van sizes kept: no
+    ' screen enters them.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        If CInt(Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
+            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+            Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 939040, "7.5 tonne")
+        End If
+        Dim n = s.Boxes.Said.Count
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        r.txtRouteName.Text = name
+        r.txtRouteDesc.Text = "Aberdeen"
+        r.cbEnabled.Checked = True
+        For Each p In {"AB1 2CD", "AB2 3EF"}
+            r.txtWayCode.Text = p
+            r.txtWayPointDist.Text = "10"
+            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
+        Next
+        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
+        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
+        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
+        sched.rbWeekly.Checked = True
+        sched.dtpStartDate.Value = day
+        sched.dtpEndDate.Value = day.AddDays(6)
+        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
+        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
+        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        v.txtVanName.Text = name & " van"
+        v.cboxVanSize.SelectedIndex = 0
+        v.txtVanDistance.Text = "100"
+        v.txtVanCapacity.Text = "20"
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
+        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
+        a.dtpTo.Value = day
+        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
+        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
+        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
+        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
+        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
+        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
+                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
+                     s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Sales Orders > New Order keys an order for the customer added in Customers (as above); it is
+    ' listed as an enquiry. With a route keyed for its post code four weeks ahead, the order status
+    ' "..." (Live Order) makes it live on the delivery date picked from that route's, the order
+    ' progress "..." (Despatched) marks it despatched, and Invoices lists it for that delivery date
+    ' and shows its invoice.
+    <Fact>
+    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
+        NewCustomer("Hart Homes")
+        Dim day = Today.AddDays(28)
+        EnterRoute("Granite", day)
+        Dim n = s.Boxes.Said.Count
+        Dim f = KeyOrder("Hart Homes", "Kitchen 1")
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and Start a New Order?",
-                      "You must Enter a Customer Ref before you can Save the Order.", "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+                      "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
         Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
         Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
         Assert.Equal({cust, cust, "930007", "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -700,12 +799,19 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Hart Homes", "Enquiry", "Enquiry", "3"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value), CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
-        ' (the order goes live, is delivered today and despatched; the status look-up of the order
-        ' screen is joined to no click in this program, see the report)
-        Sql("UPDATE s3ORDERS SET ORDSTATUS = ?, ORDPROGRESS = ? WHERE SYSID = ?", s3GBCode.cnstLIVEORDER, s3GBCode.cnstDESPATCHED, ord)
-        Sql("UPDATE s3ORDERINFO SET sACTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        Assert.Equal({"Live Order", "Amend Over"}, {f.txtOrdStatus.Text, f.txtOrdProgress.Text})
+        rs = Sql("SELECT o.ORDSTATUS, t.rROUTENAME, i.sACTDATE, d.dDATE FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERSCHEDROUTES r ON r.oORDERID = o.SYSID " &
+                 "JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE o.SYSID = ?", ord)
+        Assert.Equal({s3GBCode.cnstLIVEORDER, "Granite"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+        Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
+        Assert.Empty(Picking(Sub() f.btnLUOrderProgress.PerformClick(), "Despatched"))
+        Assert.Equal(s3GBCode.cnstDESPATCHED, CStr(Sql("SELECT ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord).Fields(0).Value))
         EnterReport(939020, "INVOICE")
         Dim inv = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
+        inv.dtpTo.Value = day
+        inv.dtpFrom.Value = day
         s.Boxes.Run(Sub() inv.btnRefresh.PerformClick())
         Dim node = inv.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
         Assert.Equal("SO" & ord & " | Hart Homes | Showroom (Live Order,Despatched)", node.Text)
@@ -779,6 +885,7 @@ Public Class FinanceJobs
             938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() f.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
         Assert.Empty(s.Boxes.Said.Skip(n))
         f.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "South").Selected = True
         f.rbWeekly.Checked = True
