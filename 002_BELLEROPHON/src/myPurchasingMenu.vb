@@ -49,8 +49,10 @@ Public Class myPurchasingMenu
             ' control of a tab page.
             myFrmPONew.TopLevel = False
             myFrmPONew.Dock = DockStyle.Fill
-            myFrmPONew.Visible = True
+            ' myDad comes first: Mono enters the form's first box, the supplier's, when it is made
+            ' visible, and that box fills its list through myDad.
             myFrmPONew.myDad = myDad
+            myFrmPONew.Visible = True
             myFrmPONew.mymum = Me
             myFrmPONew.MainForm = Me
             ' The flag is set before FormStart, so it stays True if FormStart throws, even though

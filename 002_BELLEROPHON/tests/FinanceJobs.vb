@@ -353,9 +353,7 @@ Public Class FinanceJobs
         f.chkReqDelDate.Checked = True
         f.dtpReqDelDate.Value = Today.AddDays(7)
         s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
-        ' (Mono enters the form's first box, the supplier's, when the form is made visible before it
-        ' has its main window: that box's Enter then finds no connection and says so, once.)
-        Assert.Equal({"Error Populating Supplier Names.", "Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
         Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
