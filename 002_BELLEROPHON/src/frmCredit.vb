@@ -354,8 +354,9 @@ Public Class frmCredit
                 myLine.SubItems.Add(myRs.Fields("sDESCRIPTION").Value)
                 myLine.SubItems.Add(myRs.Fields("rRANGENAME").Value)
                 myLine.SubItems.Add(myRs.Fields("cNAME").Value)
-                ' Net value is quantity times sTotalDisc. For example, 3 × 12.50 gives 37.5.
-                myNetValue = myRs.Fields("sQTY").Value * myRs.Fields("sTotalDisc").Value
+                ' Net value is quantity times the list price less sTotalDisc, the discount per unit. For
+                ' example, 3 × (15.00 − 2.50) gives 37.5.
+                myNetValue = myRs.Fields("sQTY").Value * (myRs.Fields("sLIST").Value - myRs.Fields("sTotalDisc").Value)
                 myLine.SubItems.Add(myNetValue)
                 ' ITEMID must stay the eighth subitem (index 7). The item filter, the add and
                 ' the duplicate check all read SubItems(7) of lvItems.

@@ -56,7 +56,7 @@ Public Class FinanceJobs
     End Sub
 
     ' A live sales order of two lines, as the order screens leave it once despatched: its header,
-    ' its information row and its lines (qty, item, range, colour, handing, net price).
+    ' its information row and its lines (qty, item, range, colour, handing, list price).
     Private Function EnterOrder(ByVal id As Integer, ByVal cust As Integer, ByVal progress As Integer, Optional ByVal collection As Boolean = False) As Integer
         EnterStock()
         Dim today = Now.ToString("MM/dd/yyyy")
@@ -64,10 +64,10 @@ Public Class FinanceJobs
             id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 930007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             id, id, today, "Kitchen " & id, If(collection, "True", "False"), 930004, 930005, s.Main.UserId, today)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, 930002, 2, 930004, 930005, 930006, 150, 120)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id, 930003, 1, 930004, 930005, 930006, 90, 80)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 1, id, 930002, 2, 930004, 930005, 930006, 150)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 2, id, 930003, 1, 930004, 930005, 930006, 90)
         Return id
     End Function
 
@@ -104,14 +104,16 @@ Public Class FinanceJobs
         Assert.Contains("Invoiced)", f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString()).Text)
     End Sub
 
-    ' Credit Notes lists the collected order; Adjustments shows its two lines; a credit on one line
-    ' is saved and listed; a second on the same line, and one of no value, are refused.
+    ' Credit Notes lists the order for collection keyed today (by order date); Adjustments shows its
+    ' two lines at their net value (2 and 1 at the list price of 100, no discount); a credit on one
+    ' line is saved and listed; a second on the same line, and one of no value, are refused.
     <Fact>
     Public Sub CreditNotesCreditsALine()
-        EnterCustomer(932000, "Bell Interiors")
-        Dim ord = EnterOrder(932010, 932000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
+        NewCustomer("Bell Interiors")
+        Dim ord = CInt(KeyOrder("Bell Interiors", "Kitchen 2", collection:=True).lblORDERNO.Text.Substring(2))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCredit)(s.OpenBehindGate("Finance", "Credit Notes"))
+        f.rbOrdDate.Checked = True
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim item = f.lvOrders.Items.Cast(Of ListViewItem)().Single(Function(i) CStr(i.Tag) = ord.ToString())
@@ -119,9 +121,9 @@ Public Class FinanceJobs
         item.Selected = True
         s.Boxes.Run(Sub() f.btnAdjustments.PerformClick())
         Assert.Equal("Bell Interiors", f.txtCustName.Text)
-        Assert.Equal({"BASE600", "WALL500"}, f.lvItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Assert.Equal("240", f.lvItems.Items(0).SubItems(6).Text)
-        f.lvItems.Items(1).Selected = True
+        Assert.Equal({"BASE600 200", "WALL500 100"}, f.lvItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(6).Text).OrderBy(Function(t) t))
+        Dim wall = f.lvItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "WALL500")
+        wall.Selected = True
         f.txtAdjustment.Text = ""
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("You must enter a New Credit Value before Adding.", s.Boxes.Said.Last())
@@ -130,8 +132,9 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Adjustments (1)", f.lblCreditHead.Text)
         Assert.Equal({"30", "Door scratched"}, {f.lvAdjustments.Items(0).Text, f.lvAdjustments.Items(0).SubItems(1).Text})
+        Dim line = CStr(Sql("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930003).Fields(0).Value)
         Dim rs = Sql("SELECT cCREDIT, cITEMID, cUSERID FROM s3CREDITADJUSTMENTS WHERE cORDERNO = ?", ord)
-        Assert.Equal({"30", (ord + 2).ToString(), s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({"30", line, s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Cannot Add the New Credit Adjustment value as there is already one Assigned to this item.", s.Boxes.Said.Last())
     End Sub
@@ -562,8 +565,8 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             939626, 934007, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
         Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, 934007, 930004, 939622, "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            939613, ord, 939620, 1, 930004, 930005, 930006, 300, 250)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            939613, ord, 939620, 1, 930004, 930005, 930006, 300)
         ' (the supplier's minimum order value, as its screen saves a filled-in box)
         Sql("UPDATE s3SUPPLIERS SET sMINORDVALUE = ? WHERE SYSID = ?", "0", 934007)
         Dim po As String = ""
@@ -853,7 +856,7 @@ Public Class FinanceJobs
         EnterPurchasing()
         EnterCustomer(942000, "Moor Homes")
         Dim ord = EnterOrder(942010, 942000, CInt(s3GBCode.cnstAWAITDEL))
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4, 4)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4)
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord + 4, ord, 1, 1)
         AsBuyer(Sub()
                     Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
