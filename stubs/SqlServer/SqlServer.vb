@@ -147,7 +147,11 @@ Namespace SqlServerStandIn
                     Loop
                     Dim body = sql.Substring(i + 1, Math.Min(j, sql.Length) - i - 1)
                     If c = "["c Then
+                        ' [Name]FROM and AS[Name] are two tokens there: a bare name run into a word is one here
+                        Dim word = Function(x As Char) Char.IsLetterOrDigit(x) OrElse "_@#$".Contains(x)
+                        If sb.Length > 0 AndAlso word(sb(sb.Length - 1)) Then sb.Append(" "c)
                         sb.Append(Ident(body.Replace("]]", "]")))
+                        If j + 1 < sql.Length AndAlso word(sql(j + 1)) Then sb.Append(" "c)
                     Else
                         sb.Append(ChrW(1) & lits.Count & ChrW(2))
                         lits.Add(c & body & c)
