@@ -80,7 +80,7 @@ Namespace SqlServerStandIn
             Dim db As String = Nothing
             ' a batch of a procedure's name alone runs it, as EXEC name does
             If Regex.IsMatch(sql, "^\s*[\w.\[\]]+[\s;]*$") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO)\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
-            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
+            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'|\d:\d{2}:\d{2}:\d{1,3}\s*([AP]M\s*)?'", RegexOptions.IgnoreCase), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
                 Record(conn, Declared(Tokens(sql)))
@@ -131,7 +131,7 @@ Namespace SqlServerStandIn
         End Function
 
         ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
-        ' dates (see Dates) lets '' and a time alone meet a datetime column as in SQL Server (see Dated).
+        ' dates (see Dates) lets '', a time alone and hh:mm:ss:mmm meet a datetime column as in SQL Server (see Dated).
         Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing) As String
             Dim lits As New List(Of String), sb As New StringBuilder(), n = 0, i = 0
             ' string literals are set aside, [names] made PostgreSQL's, comments dropped
@@ -292,8 +292,9 @@ Namespace SqlServerStandIn
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
         End Function
 
-        ' SQL Server reads '' as 1900-01-01 and a time alone as that time on 1900-01-01 where it meets a datetime;
-        ' PostgreSQL takes neither. Such a literal (of lits, set aside in s) becomes that whole datetime in
+        ' SQL Server reads '' as 1900-01-01, a time alone as that time on 1900-01-01 and hh:mm:ss:mmm (a colon
+        ' before the milliseconds) as hh:mm:ss.mmm where it meets a datetime; PostgreSQL takes none of them.
+        ' Such a literal (of lits, set aside in s) becomes that whole datetime in
         ' col = '...' (<>, <, >, <=, >= too) and as the value of col in INSERT INTO t [(cols)] VALUES (...) or
         ' SELECT ..., where col is a datetime column of a table that s names; '' meeting a whole-number column
         ' (listed as #col) is 0 there.
@@ -301,7 +302,9 @@ Namespace SqlServerStandIn
             Dim fix = Sub(v As String, whole As Boolean)
                           Dim m = Regex.Match(v, "^\s*\x01(\d+)\x02\s*$")
                           If Not m.Success Then Return
-                          Dim k = CInt(m.Groups(1).Value), t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
+                          Dim k = CInt(m.Groups(1).Value)
+                          lits(k) = Regex.Replace(lits(k), "(\d:\d{2}:\d{2}):(\d{1,3})(?=\s*([AP]M\s*)?'$)", Function(x) x.Groups(1).Value & "." & x.Groups(2).Value.PadLeft(3, "0"c), RegexOptions.IgnoreCase)
+                          Dim t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
                           If whole Then
                               If lits(k) = "''" Then lits(k) = "0"
                           ElseIf t.Success Then
