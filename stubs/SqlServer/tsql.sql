@@ -53,6 +53,15 @@ SELECT tsql_once('CREATE OPERATOR dbo.<> (LEFTARG = integer, RIGHTARG = text, FU
 SELECT tsql_once('CREATE OPERATOR dbo.~~ (LEFTARG = integer, RIGHTARG = text, FUNCTION = tsql_intlike)');
 SELECT tsql_once('CREATE OPERATOR dbo.!~~ (LEFTARG = integer, RIGHTARG = text, FUNCTION = tsql_intnotlike)');
 
+-- text goes into a number column as SQL Server converts it (also a ? value, which DISTINCT or UNION makes text)
+DO $$ DECLARE s text; t text; BEGIN
+  FOREACH s IN ARRAY ARRAY['text', 'varchar', 'bpchar', 'citext'] LOOP
+    FOREACH t IN ARRAY ARRAY['smallint', 'integer', 'bigint', 'real', 'double precision', 'numeric'] LOOP
+      PERFORM tsql_once(format('CREATE CAST (%s AS %s) WITH INOUT AS ASSIGNMENT', s, t));
+    END LOOP;
+  END LOOP;
+END $$;
+
 -- + joins strings; a date plus or minus a number moves it by days
 CREATE OR REPLACE FUNCTION tsql_dateadd_days(timestamp, numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS 'SELECT $1 + $2 * interval ''1 day''';
 CREATE OR REPLACE FUNCTION tsql_datesub_days(timestamp, numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS 'SELECT $1 - $2 * interval ''1 day''';
