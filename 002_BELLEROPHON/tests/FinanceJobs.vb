@@ -222,15 +222,15 @@ Public Class FinanceJobs
 
     ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
-    ' refused. It is then authorised, offered for ordering in My PO's, invoiced and un-ordered in
-    ' All PO's (the steps below).
+    ' refused. The buyer is made an authoriser in Purchase Management; the order is then authorised,
+    ' offered for ordering in My PO's, invoiced and un-ordered in All PO's (the steps below).
     <Fact>
     Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
         EnterCustomer(934100, "Dale Builders")
-        Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
         AsBuyer(Sub()
                     NewPurchaseOrder()
+                    AddAuthoriser()
                     AuthorisePurchaseOrder()
                     OrderPurchaseOrder()
                     InvoicePurchaseOrder()
@@ -273,6 +273,25 @@ Public Class FinanceJobs
         Assert.Equal({"Are you sure you want to set all items as invoiced?"}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
         Assert.Equal({"10", "1"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' Purchase Management (as System Options also opens it): the buyer's purchasing power, picked in
+    ' the staff list, is added as an authorisation user (confirmed); picked in that list, the buyer
+    ' is listed among those it can authorise.
+    Private Sub AddAuthoriser()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
+        Dim f = Session.Find(Of frmPOManage)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim n = s.Boxes.Said.Count
+        Dim user = s.Main.UserId.ToString()
+        s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = user))
+        s.Boxes.Run(Sub() f.btnAddAuth.PerformClick())
+        Assert.Equal({"Add this staff member as an authorisation user?"}, s.Boxes.Said.Skip(n))
+        s.Boxes.Run(Sub() f.gvAuthUsers.FocusedRowHandle = Enumerable.Range(0, f.gvAuthUsers.RowCount).Single(Function(i) CStr(f.gvAuthUsers.GetRowCellValue(i, "USERID")) = user))
+        Dim name = CStr(f.gvAuthUsers.GetRowCellValue(f.gvAuthUsers.FocusedRowHandle, "Name"))
+        Assert.Equal(name & " can authorise", f.GroupControl4.Text)
+        Assert.Equal({name}, Enumerable.Range(0, f.gvCanAuth.RowCount).Select(Function(i) CStr(f.gvCanAuth.GetRowCellValue(i, "Name"))))
     End Sub
 
     ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
