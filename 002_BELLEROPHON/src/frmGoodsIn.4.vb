@@ -429,7 +429,7 @@ Partial Public Class frmGoodsIn
                 newUN = uN + qty
                 ' The log is written only when a levels row exists. The UPDATE below runs either
                 ' way and changes nothing when no row matches.
-                Call logTransaction(myStockID, rangeID, trLogType, myDad, tbDispNoteNo.Text, CURRENT, newCURRENT, ALLOCATED, newALLOCATED, ORDER, newORDER, qty, 0, 0, "")
+                Call logTransaction(myStockID, rangeID, trLogType, myDad, tbDispNoteNo.Text, CURRENT, newCURRENT, ALLOCATED, newALLOCATED, ORDER, newORDER, uN, newUN, qty, "")
 
             End If
             myRec.Close()

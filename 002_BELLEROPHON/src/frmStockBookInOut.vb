@@ -358,11 +358,11 @@ Public Class frmStockBookInOut
     End Sub
 
     Private Sub chkboxShowLocsForItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkboxShowLocsForItem.Click
-        PopLocations(chkboxShowLocsForItem.Checked, gcLocations, gvLocations)
+        PopLocations(Not chkboxShowLocsForItem.Checked, gcLocations, gvLocations)
     End Sub
 
     Private Sub chkboxShowLocsForItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkboxShowLocsForItem1.Click
-        PopLocations(chkboxShowLocsForItem1.Checked, gcAllLocations, gvAllLocations)
+        PopLocations(Not chkboxShowLocsForItem1.Checked, gcAllLocations, gvAllLocations)
     End Sub
 
     Private Sub chkboxFuzzy_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkboxFuzzy.CheckedChanged
@@ -446,16 +446,21 @@ Public Class frmStockBookInOut
                 ' those boxes is still empty.
                 iBegQty = CLng(txtQty.Text)
                 iCurr = CLng(txtCurr.Text)
-                Dim iCurrEnd As Long = CLng(txtCurr.Text)
+                Dim iCurrEnd As Long = iCurr
                 iAlloc = CLng(txtAlloc.Text)
                 Dim iAllocEnd As Long = iAlloc
                 iOnOrd = CLng(txtOnOrd.Text)
                 Dim iOnOrdEnd As Long = iOnOrd
                 Dim iUnAlloc As Long = CLng(txtUnAlloc.Text)
-                ' The logged end value mirrors the subtraction above. With 10 unallocated and a
-                ' quantity of 4, the end value is 6. Current, allocated and on order are logged
-                ' with the same start and end value.
-                Dim iEndQty As Long = iUnAlloc - iBegQty
+                Dim iEndQty As Long = iUnAlloc
+                ' The logged end values mirror the update above: current plus the quantity, or
+                ' unallocated less it. With 10 unallocated and a quantity of 4, the end value is
+                ' 6. Allocated and on order are logged with the same start and end value.
+                If bUpdCurr = True Then
+                    iCurrEnd = iCurr + iBegQty
+                Else
+                    iEndQty = iUnAlloc - iBegQty
+                End If
                 ' CInt narrows each Long here, so a value outside the Int32 range throws
                 ' OverflowException.
                 logTransaction(CInt(sStockID), CInt(sRangeColID), CInt(iTransID), myDad, myDad.UserName, CInt(iCurr), CInt(iCurrEnd), CInt(iAlloc), CInt(iAllocEnd), CInt(iOnOrd), CInt(iOnOrdEnd), CInt(iUnAlloc), CInt(iEndQty), CInt(iBegQty), "")

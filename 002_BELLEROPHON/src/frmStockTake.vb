@@ -432,9 +432,9 @@ Public Class frmStockTake
                                     Dim lSubs As Long = 0
                                     Dim sREFID As Long = 0
                                     lPrevLevel = iToMove
-                                    lActualLevel = CLng(dgvItem.Cells(7).Value)
-                                    ' With counted 7 and a move of -3, this logs actual 7, new
-                                    ' 4 and previous -3.
+                                    lActualLevel = CLng(dgvItem.Cells(6).Value)
+                                    ' With expected 10 and counted 7 (a move of -3), this logs
+                                    ' 10 before, 7 after and a move of -3.
                                     lNewLevel = lActualLevel + lPrevLevel
                                     ' first make the record of his new level!!!
 
@@ -466,7 +466,7 @@ Public Class frmStockTake
                                     Dim lSubs As Long = 0
                                     Dim sREFID As Long = 0
                                     lPrevLevel = iToMove
-                                    lActualLevel = CLng(dgvItem.Cells(7).Value)
+                                    lActualLevel = CLng(dgvItem.Cells(6).Value)
                                     lNewLevel = lActualLevel + lPrevLevel
                                     ' first make the record of his new level!!!
                                     logTransaction(sItemID, slocID, iLogType, myDad, myDad.UserName, lActualLevel, lNewLevel, lJournalNumber, intLot, bBackOrder, lForward, lSubs, sREFID, lPrevLevel, "")
@@ -548,10 +548,11 @@ Public Class frmStockTake
                                 Dim sREFID As Long = 0
                                 lPrevLevel = iToMove
                                 lActualLevel = CLng(dgvItem.Cells(7).Value)
-                                ' With counted 7 and a move of -3, this logs new level 10.
+                                ' With counted 7 and a move of -3, this logs 7 before, 10 after
+                                ' and a move of +3.
                                 lNewLevel = lActualLevel - lPrevLevel
                                 ' first make the record of his new level!!!
-                                logTransaction(sItemID, slocID, iLogType, myDad, myDad.UserName, lActualLevel, lNewLevel, lJournalNumber, intLot, bBackOrder, lForward, lSubs, sREFID, lPrevLevel, "")
+                                logTransaction(sItemID, slocID, iLogType, myDad, myDad.UserName, lActualLevel, lNewLevel, lJournalNumber, intLot, bBackOrder, lForward, lSubs, sREFID, -lPrevLevel, "")
                             End If
                         End If
                     End If

@@ -3,6 +3,7 @@ Imports DevExpress.XtraNavBar
 
 ' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
 ' trial's licence gate by clicking its link as a user does, on data the tests enter.
+<TestCaseOrderer("BELLEROPHON.StockTransactionsLast", "BELLEROPHON.Tests")>
 Public Class StockJobs
     Implements IClassFixture(Of HelpdeskSession)
     Private Const Stock As String = "Stock & M.R.P"
@@ -83,6 +84,32 @@ Public Class StockJobs
         Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() press.Invoke(c, {c.Properties.Buttons(0)}))
     End Sub
+
+    ' Books qty of an item in (its one range) at a location through Stock Book In/Out, as a user
+    ' does: the item found by its code, "Only Show Locations Assigned to Item" ticked off to list
+    ' every location, the location picked and the current level updated. Gives the screen.
+    Private Function BookIn(ByVal code As String, ByVal location As String, ByVal qty As Integer) As frmStockBookInOut
+        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
+        f.txtCodeSearch.Text = code
+        Press(f.txtCodeSearch)
+        Assert.Equal(1, f.gvResults.RowCount)
+        Tick(f.chkboxShowLocsForItem)
+        f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = location)
+        f.txtQty.Value = qty
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Return f
+    End Function
+
+    ' The moves logged for an item, oldest first: type and quantity, and the levels before and after.
+    Private Function Moves(ByVal stockId As Integer) As List(Of String)
+        Dim rs = Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
+        Dim found As New List(Of String)
+        While Not rs.EOF
+            found.Add(String.Format("{0} {1}: current {2} -> {3}, on order {4} -> {5}, unallocated {6} -> {7}", Enumerable.Range(0, 8).Select(Function(i) rs.Fields(i).Value).ToArray()))
+            rs.MoveNext()
+        End While
+        Return found
+    End Function
 
     ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
     Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
@@ -314,88 +341,79 @@ Public Class StockJobs
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
-    ' Stock Book In/Out books 5 of an item's range into a location and 2 out again: the range's
-    ' current level, the location's count and the stock transactions follow.
+    ' Stock Book In/Out books 5 of an item in at a location and 2 out again: the location and the
+    ' range's current level hold 3, and each move is logged with the current level before and after
+    ' it. "Only Show Locations Assigned to Item" ticked shows the item's one location, unticked
+    ' every location.
     <Fact>
     Public Sub StockBookInOutMovesTheLevels()
         StockItemWithARange(7920000, "SHELF1", "Classic")
-        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
-        f.txtCodeSearch.Text = "SHELF1"
-        Press(f.txtCodeSearch)
-        Assert.Equal(1, f.gvResults.RowCount)
+        Dim f = BookIn("SHELF1", "BINSHELF1", 5)
         Assert.Equal("Classic", CStr(f.gvRangeCol.GetRowCellValue(f.gvRangeCol.FocusedRowHandle, "Range")))
-        Tick(f.chkboxShowLocsForItem)
-        Tick(f.chkboxShowLocsForItem)
-        f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = "BINSHELF1")
-        f.txtQty.Value = 5
-        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("5", f.txtCurr.Text)
+        Assert.True(f.chkboxShowLocsForItem.Checked)
+        Assert.Equal(1, f.gvLocations.RowCount)
         Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
+        Tick(f.chkboxShowLocsForItem)
+        Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
+        Tick(f.chkboxShowLocsForItem)
+        Assert.Equal("BINSHELF1", CStr(f.gvLocations.GetRowCellValue(0, "BASE")))
+        f.gvLocations.FocusedRowHandle = 0
         f.txtQty.Value = -2
         Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
         Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
-        Dim rs = Sql("SELECT t.QTY, y.sDESC FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", 7920000)
-        Dim moves As New List(Of String)
-        While Not rs.EOF
-            moves.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
-            rs.MoveNext()
-        End While
-        Assert.Equal({"5 BOOK IN", "-2 BOOK OUT"}, moves)
+        Assert.Equal({"BOOK IN 5: current 0 -> 5, on order 0 -> 0, unallocated 0 -> 0",
+                      "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(7920000))
     End Sub
 
-    ' Stock Transactions lists the moves of the last days with their type, range and user; a
-    ' search by user name finds them.
+    ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
+    ' StockTransactionsLast): Book In/Out's, Goods In's and Stock Take's, each with its type,
+    ' quantity, range and the current level before and after it; a search by user name finds them.
     <Fact>
     Public Sub StockTransactionsListsTheMoves()
-        StockItemWithARange(7930000, "RAIL1", "Modern")
-        For Each m In {New With {.Id = 7930010, .Type = 2, .Qty = 7, .B = 0, .A = 7}, New With {.Id = 7930011, .Type = 3, .Qty = -4, .B = 7, .A = 3}}
-            ' as logTransaction writes a move
-            Sql("INSERT INTO agSTOCKTRANSACTION (sysSTOCKTRANSACTION, STOCKID, CRID, MOVETYPE, QTY, CURRQTYB, CURRQTYA, ALLOCQTYB, ALLOCQTYA, ORDQTYB, ORDQTYA, unAllocQTYB, unAllocQTYA, USERID, dDATE, ID) VALUES (?, ?, ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?)",
-                m.Id, 7930000, 7930002, m.Type, m.Qty, m.B, m.A, s.Main.UserId, Now.ToString("MM/dd/yyyy H:mm"), "ADMIN")
-        Next
         Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
         f.rdSearchBy.SelectedIndex = 3
         f.txtSearch.Text = "ADMIN"
         Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
-        Dim rows = Enumerable.Range(0, f.GridViewTrans.RowCount).Where(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "PRODUCT CODE")) = "RAIL1").
-            Select(Function(i) CStr(f.GridViewTrans.GetRowCellValue(i, "MoveType")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Qty")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "Range")) & " " & CStr(f.GridViewTrans.GetRowCellValue(i, "CurrQtyAfter"))).OrderBy(Function(x) x).ToList()
-        Assert.Equal({"BOOK IN 7 Modern 7", "BOOK OUT -4 Modern 3"}, rows)
+        Dim v = f.GridViewTrans
+        Dim rows = Enumerable.Range(0, v.RowCount).Where(Function(i) {"SHELF1", "HINGE9", "PLINTH1"}.Contains(CStr(v.GetRowCellValue(i, "PRODUCT CODE")))).
+            Select(Function(i) String.Join(" ", {"PRODUCT CODE", "MoveType", "Qty", "Range", "CurrQtyBefore", "CurrQtyAfter"}.Select(Function(c) CStr(v.GetRowCellValue(i, c))))).
+            OrderBy(Function(x) x, StringComparer.Ordinal).ToList()
+        Assert.Equal({"HINGE9 GOODS IN 2 Standard 4 6", "HINGE9 GOODS IN 4 Standard 0 4",
+                      "PLINTH1 BOOK IN 8 Plain 0 8", "PLINTH1 STOCK TAKE -1 Plain 8 7",
+                      "SHELF1 BOOK IN 5 Classic 0 5", "SHELF1 BOOK OUT -2 Classic 5 3"}, rows)
     End Sub
 
-    ' A stock take counts what a location holds: listed, published, loaded back, the count of 3
-    ' entered where 5 were expected and the live stock updated: the location and the colour's
-    ' current level now hold 3.
+    ' A stock take counts what a location holds: listed, published, loaded back, the count of 7
+    ' entered where 8 were booked in, and the live stock updated: the location and the range's
+    ' current level now hold 7, and the move is logged as 8 before and 7 after.
     <Fact>
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
-        ' a made-in item in one colour, 5 of it at a location, as Stock Records and Book In/Out write them
-        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 7950001, "YARD", 2, "B", "1")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
-            7950002, "Maple", "MAP", "Maple", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, 'True')", 7950003, 7950003, "PLINTH1", "Plinth")
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 7950004, 7950003, 7950002)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sMAXLEVEL, sMINLEVEL, sALLOCATED, sCURRENT, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 250, 0, 0, 5, 0, 0)", 7950005, 7950003, 7950002)
-        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, 5)", 7950006, 7950003, 7950002, 7950001)
+        StockItemWithARange(7950000, "PLINTH1", "Plain")
+        BookIn("PLINTH1", "BINPLINTH1", 8)
         Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         Assert.Equal({"Please fill in required data"}, s.Saying(Sub() f.btList.PerformClick()))
-        f.tbName.Text = "Yard count"
+        f.tbName.Text = "Plinth count"
         f.cbTakeType.SelectedItem = "Stock"
-        f.cbLocations.SelectedItem = "YARD"
+        f.cbLocations.SelectedItem = "BINPLINTH1"
         Assert.Empty(s.Saying(Sub() f.btList.PerformClick()))
         Assert.Equal(1, f.dgvStockList.Rows.Count)
         Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, s.Saying(Sub() f.bPublish.PerformClick()))
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
-        s.Boxes.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbLoadName, {EventArgs.Empty}))
-        f.tbLoadName.SelectedItem = "Yard count"
+        s.Boxes.Run(Sub() Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
+        f.tbLoadName.SelectedItem = "Plinth count"
         Assert.Empty(s.Saying(Sub() f.btLoad.PerformClick()))
         Dim row = f.dgvStockList.Rows(0)
         Assert.Equal("PLINTH1", CStr(row.Cells("Our Code").Value))
-        row.Cells(7).Value = 3
+        Assert.Equal(8, CInt(row.Cells("Expected").Value))
+        row.Cells(7).Value = 7
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, s.Saying(Sub() f.btUpdate.PerformClick()))
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?", 7950006))
-        Assert.Equal("3", Scalar("SELECT sCURRENT FROM s3STOCKLEVELS WHERE SYSID = ?", 7950005))
+        Assert.Equal("7", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7950000))
+        Assert.Equal("7", Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7950004))
+        Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(7950000).Last())
     End Sub
 
     ' Stock Export writes the published items with their price in each range of the ticked
@@ -456,8 +474,9 @@ Public Class StockJobs
     End Sub
 
     ' Goods In: a delivery note of a supplier is made, the purchase order it brings is linked to it,
-    ' and its line is booked in: the order line is received, the order closed, and the item's range
-    ' gains the stock it had on order.
+    ' and its line is booked in: 4 of the 6 first, with the reason the rest is short, then the other
+    ' 2: the order line is received, the order closed, the item's range gains the stock it had on
+    ' order, and each receipt is logged with its quantity and the levels before and after it.
     <Fact>
     Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
         StockItemWithARange(7980000, "HINGE9", "Standard")
@@ -491,8 +510,20 @@ Public Class StockJobs
         Assert.Equal(1, f.lvUpdate.Items.Count)
         s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
         Assert.Equal("6", f.tbReq.Text)
-        f.tbQTYREC.Text = "6"
+        f.tbQTYREC.Text = "4"
+        Assert.True(f.cbReason.Visible)
+        s.Boxes.Run(Sub() Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+        f.cbReason.SelectedItem = "Missing"
         Dim no As New MessageBoxes(2)   ' no labels printed
+        no.Run(Sub() f.btUpdate.PerformClick())
+        Assert.Equal({"Line update successful. Print Labels?"}, no.Said)
+        Assert.Equal("MIS", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
+        Assert.Equal("ORD", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
+        s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
+        Assert.Equal("2", f.tbReq.Text)
+        f.tbQTYREC.Text = "2"
+        Assert.False(f.cbReason.Visible)
+        no = New MessageBoxes(2)
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
         Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
@@ -500,7 +531,9 @@ Public Class StockJobs
         Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
         Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
-        Assert.Equal("DN-77", Scalar("SELECT t.ID FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? AND y.sDESC = 'GOODS IN'", 7980000))
+        Assert.Equal({"GOODS IN 4: current 0 -> 4, on order 6 -> 2, unallocated 0 -> 4",
+                      "GOODS IN 2: current 4 -> 6, on order 2 -> 0, unallocated 4 -> 6"}, Moves(7980000))
+        Assert.Equal("DN-77", Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", 7980000))
     End Sub
 
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
@@ -683,5 +716,20 @@ Public Class StockJobs
     ' The default machine group the route screens take: the first of the default ones by name, last first.
     Private Function DefaultGroupId() As String
         Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
+    End Function
+End Class
+
+' Runs the stock jobs in xunit's own order, but Stock Transactions last: it lists the moves that
+' the other jobs' screens made.
+Public Class StockTransactionsLast
+    Implements Xunit.Sdk.ITestCaseOrderer
+    Private ReadOnly byDefault As Xunit.Sdk.ITestCaseOrderer
+
+    Public Sub New(ByVal sink As Xunit.Abstractions.IMessageSink)
+        byDefault = New Xunit.Sdk.DefaultTestCaseOrderer(sink)
+    End Sub
+
+    Public Function OrderTestCases(Of TTestCase As Xunit.Abstractions.ITestCase)(ByVal testCases As IEnumerable(Of TTestCase)) As IEnumerable(Of TTestCase) Implements Xunit.Sdk.ITestCaseOrderer.OrderTestCases
+        Return byDefault.OrderTestCases(testCases).OrderBy(Function(t) t.TestMethod.Method.Name = "StockTransactionsListsTheMoves").ToList()
     End Function
 End Class
