@@ -104,7 +104,7 @@ Public Class frmswitchuser : Inherits System.Windows.Forms.Form
                                 myDad.FormLoad(e)
 
                                 myDad.Show()
-                                Me.Hide()
+                                Me.Close()
                                 myDad.mTimer.Enabled = True
                                 LogLogout(myDad, myOldUserID)
                             Else

@@ -69,7 +69,8 @@ Public Class SystemOptionsJobs
     End Sub
 
     ' Staff/Users: a new staff member, then a user for them; the user can then switch in (Switch
-    ' User), is refused a screen their access level does not reach, and the administrator switches back.
+    ' User), is refused a screen their access level does not reach, and the administrator switches
+    ' back, to a main window that is enabled and can be closed.
     <Fact>
     Public Sub StaffAndUsersAddsAStaffMemberAndAUserWhoCanLogIn()
         Dim m = SysMenu()
@@ -114,6 +115,12 @@ Public Class SystemOptionsJobs
         Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "System Options")
         SwitchUser("ADMIN", "admin")
         Assert.Equal(admin, s.Main.UserId)
+        ' (the main window is enabled again after each switch, so Close asks to exit: No here)
+        Assert.True(s.Main.Enabled)
+        Dim no As New MessageBoxes(2)
+        no.Run(Sub() s.Main.Close())
+        Assert.Equal({"Are you sure you want to Exit the System? All Un-Saved work will be lost."}, no.Said)
+        Assert.False(s.Main.IsDisposed)
     End Sub
 
     ' Switch User refuses a wrong password and keeps the user who is logged in.
