@@ -93,7 +93,7 @@ Partial Public Class frmBellerophon
     Public bDelNotes As Boolean = False
     Public bExpectedDels As Boolean = False
     Public bShowReps As Boolean = False
-    Dim bMyInteract As Boolean = False
+    Public bMyInteract As Boolean = False
     Dim bMyAlerts As Boolean = False
     Public bHelpDeskMain As Boolean = False
     Public bIntakeAna As Boolean = False
@@ -103,7 +103,7 @@ Partial Public Class frmBellerophon
     Public bMyCust As Boolean = False
     Public bMyCRMAlerts As Boolean = False
     Public bCRMCampaigns As Boolean = False
-    Dim bMyUserInt As Boolean = False
+    Public bMyUserInt As Boolean = False
     Dim bMyWeb As Boolean = False
     Public bHelpMe As Boolean = False
     Public bMyShorts As Boolean = False

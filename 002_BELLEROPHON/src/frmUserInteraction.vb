@@ -68,4 +68,19 @@ Public Class frmUserInteraction
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         GetMessages()
     End Sub
+
+    ''' <summary>
+    ''' Closing the tab lets the navigation link and the status-bar messages open the screen again.
+    ''' </summary>
+    Private Sub frmUserInteraction_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        Try
+            myMum.bMyUserInt = False
+            myMum.bMyInteract = False
+        Catch ex As Exception
+        End Try
+        Try
+            DelUserScreen(Me.Tag, myDad, 0)
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class

@@ -427,6 +427,22 @@ Public Class SystemOptionsJobs
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ' My User Interaction opens again once its tab is closed.
+    <Fact>
+    Public Sub MyUserInteractionOpensAgainOnceClosed()
+        Dim tabs = Function() s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My User Interaction").ToList()
+        For Each p In tabs()
+            p.Dispose()
+        Next
+        For Each i In {1, 2}
+            Dim page = s.Open("User Options", "My User Interaction")
+            Assert.Equal({page}, tabs())
+            Assert.IsType(Of frmUserInteraction)(page.Controls(0))
+            s.Boxes.Run(Sub() s.Main.bbiCloseCurTab.PerformClick())
+            Assert.Empty(tabs())
+        Next
+    End Sub
+
     ' My Shortcuts (the desktop menu's) lists the screens open in tabs for a new shortcut; the
     ' icons to go with it came without their images, so none can be picked and the preview asks
     ' for one.
