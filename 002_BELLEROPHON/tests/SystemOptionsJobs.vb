@@ -427,6 +427,38 @@ Public Class SystemOptionsJobs
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ' My Shortcuts (the desktop menu's): New Shortcut offers the screens open in tabs and the icons,
+    ' Preview names the shortcut after the screen picked, Save keeps it for the user (once: later
+    ' calls find it).
+    Private Sub SaveShortcut()
+        If Count("SELECT COUNT(*) FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId) > 0 Then Return
+        s.Open("User Options", "My Customisation")
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Shortcuts").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() Click(f.newShortcutBtn))
+        f.ListBoxControl1.SelectedItem = "My Customisation"
+        f.ImageListBoxControl1.SelectedIndex = f.ImageListBoxControl1.Items.Count - 1
+        s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
+        Assert.Equal("My Customisation", f.shortcutNameTxtBox.Text)
+        f.shortcutNameTxtBox.Text = "Customise"
+        s.Boxes.Run(Sub() Click(f.saveShortcutBtn))
+    End Sub
+
+    ' My Shortcuts saves a shortcut to an open screen with the icon picked (the last of its list).
+    <Fact>
+    Public Sub MyShortcutsSavesAShortcut()
+        Dim n = s.Boxes.Said.Count
+        SaveShortcut()
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Single(Function(t) t.Text = "My Shortcuts"))
+        Dim rs = Sql("SELECT SCNAME, FORMID, FORMNAME, SCICON FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId)
+        Assert.Equal({"Customise", "My Customisation", "frmCustom", CStr(f.ImageListBoxControl1.Items.Count - 1)}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("Customise", f.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().Single().Text)
+    End Sub
+
     ' My User Interaction opens again once its tab is closed.
     <Fact>
     Public Sub MyUserInteractionOpensAgainOnceClosed()
@@ -441,27 +473,6 @@ Public Class SystemOptionsJobs
             s.Boxes.Run(Sub() s.Main.bbiCloseCurTab.PerformClick())
             Assert.Empty(tabs())
         Next
-    End Sub
-
-    ' My Shortcuts (the desktop menu's) lists the screens open in tabs for a new shortcut; the
-    ' icons to go with it came without their images, so none can be picked and the preview asks
-    ' for one.
-    <Fact>
-    Public Sub MyShortcutsListsTheOpenScreens()
-        s.Open("User Options", "My Customisation")
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Shortcuts").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
-        Assert.Equal("My Shortcuts", s.Main.xtcMain.SelectedTabPage.Text)
-        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
-        s.Boxes.Run(Sub() Click(f.newShortcutBtn))
-        Assert.Contains("My Customisation", Enumerable.Range(0, f.ListBoxControl1.Items.Count).Select(Function(i) CStr(f.ListBoxControl1.Items(i))))
-        f.ListBoxControl1.SelectedItem = "My Customisation"
-        Assert.Equal(0, f.ImageListBoxControl1.Items.Count)
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
-        Assert.Equal({"Please select a valid screen and an icon"}, s.Boxes.Said.Skip(n))
     End Sub
 
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
@@ -485,14 +496,11 @@ Public Class SystemOptionsJobs
         Assert.Equal("My User Interaction", s.Main.xtcMain.SelectedTabPage.Text)
     End Sub
 
-    ' The desktop's Show shortcuts shows the user's shortcut tiles (as My Shortcuts saves them), a
+    ' The desktop's Show shortcuts shows the user's shortcut tiles (one saved in My Shortcuts), a
     ' tile opens the screen it names, and Hide shortcuts hides them again; both are kept.
     <Fact>
     Public Sub ShortcutsShowOpenAndHide()
-        Sql("INSERT INTO S3SHORTCUTS (SCNAME, SCICON, USERID, FORMID, SYSSHORTCUTS, FORMNAME, iCOL) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            "Customise", 0, s.Main.UserId, "My Customisation", 920001, "frmCustom", System.Drawing.Color.Black.ToArgb())
-        ' (the program's icons came without their images: the collection gets the one the tile shows)
-        If s.Main.ImageCollection.Images.Count = 0 Then s.Main.ImageCollection.AddImage(New System.Drawing.Bitmap(32, 32))
+        SaveShortcut()
         Dim shown = Function() CBool(Sql("SELECT SHOWSHORTCUTS FROM S3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields(0).Value)
         s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
         s.Boxes.Run(Sub() s.Main.showShortcuts.PerformClick())
