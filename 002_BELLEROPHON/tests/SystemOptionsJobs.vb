@@ -475,6 +475,21 @@ Public Class SystemOptionsJobs
         Next
     End Sub
 
+    ' Lookup Maintenance lists the lookups of the Help Desk edition's Customers and adds a credit
+    ' code.
+    <Fact>
+    Public Sub LookupMaintenanceAddsACreditCode()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        Assert.Equal({"Country Codes", "Credit Codes", "Manager Codes"}, Enumerable.Range(0, f.GridViewTables.RowCount).Select(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table"))))
+        f.GridViewTables.FocusedRowHandle = 1
+        s.Boxes.Run(Sub() Click(f.btnAddNew))
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "C30")
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Click(f.btnSaveNew)))
+        Assert.Equal("30 days", CStr(Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
+    End Sub
+
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
     ' Interaction when another user did.
     <Fact>

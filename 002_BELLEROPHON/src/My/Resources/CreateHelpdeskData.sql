@@ -10,3 +10,7 @@ INSERT INTO [dbo].[s3TITLES] ([TITLE]) VALUES ('Mr'), ('Mrs'), ('Miss'), ('Ms'),
 GO
 INSERT INTO [dbo].[s3COUNTRYCODES] ([SYSID], [cCODE], [cHOMECODE]) VALUES (1, 'UK', 1)
 GO
+INSERT INTO [dbo].[agLOOKUPS] ([sTABLENAME], [sTABLEDESC], [sPKFIELD], [sUNIQUEFIELD], [bSHOWPKFIELD], [bGENERATEID]) VALUES
+  ('s3COUNTRYCODES', 'Country Codes', 'SYSID', 'cCODE', 0, 1), ('s3CUSTOMERCREDIT', 'Credit Codes', 'SYSID', 'cCODE', 0, 1),
+  ('s3MANAGERCODES', 'Manager Codes', 'SYSID', 'mSTAFFCODE', 0, 1)
+GO
