@@ -490,6 +490,60 @@ Public Class SystemOptionsJobs
         Assert.Equal("30 days", CStr(Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
     End Sub
 
+    ' Help Me's HelpDesk request, for a department whose request asks for a room, a printer and the
+    ' software (a text, a list and a multiple choice, set up on Help Desk's Maintenance page): the
+    ' job is logged with what was entered, and the user is told its number.
+    <Fact>
+    Public Sub HelpMeLogsAHelpDeskRequest()
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Desk" OrElse t.Text = "Help Me").ToList()
+            p.Dispose()
+        Next
+        Dim cs = Session.Find(Of frmCustServ)(s.Open("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Dim admin = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        Dim said As New List(Of String)
+        For Each field In {({"Room", "Text", ""}), ({"Printer", "Single Selection", "Laser"}), ({"Software", "Multiple Selection", "Word"})}
+            admin.txtNewType.Text = field(0)
+            admin.listFormat.SelectedItem = field(1)
+            said.AddRange(s.Saying(Sub() Click(admin.bttnAddNewType)))
+            If field(2) = "" Then Continue For
+            admin.gridviewTypes.FocusedRowHandle = Enumerable.Range(0, admin.gridviewTypes.RowCount).Single(Function(i) CStr(admin.gridviewTypes.GetRowCellValue(i, "sDESC")) = field(0))
+            admin.bttnEditAddSub.Text = field(2)
+            said.AddRange(s.Saying(Sub() Invoke(admin.bttnEditAddSub, "OnKeyUp", New KeyEventArgs(Keys.Enter))))
+        Next
+
+        Dim f = Session.Find(Of frmHelpDeskHelpMe)(s.OpenBehindGate("User Options", "Help Me"))
+        f.ComDept.SelectedItem = "Administration"
+        Dim inputs = f.flowTypes.Controls.Cast(Of Control)().Select(Function(p) p.Controls(1)).ToList()
+        inputs(0).Text = "B12"
+        DirectCast(inputs(1), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = "Laser"
+        DirectCast(inputs(2), DevExpress.XtraEditors.CheckedListBoxControl).SetItemChecked(0, True)
+        f.txtNotes.Text = "Out of toner"
+        said.AddRange(s.Saying(Sub() Click(f.btnSendRequest)))
+        ' (with no mail server set up, the confirmation e-mail is not sent)
+        Assert.Equal({"Send this Request?", "Error sending Email.", "Request logged"}, said)
+        Dim job = Sql("SELECT iJOBNO, iJOBINFOID FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Out of toner%")
+        Dim info = Sql("SELECT s.sDESC, i.sTEXT FROM agHELPDESKJOBINFO i JOIN agHELPDESKSUB s ON s.SYSHELPDESKSUB = i.iTYPEID WHERE i.iJOBINFOID = ? ORDER BY s.sDESC", CStr(job.Fields("iJOBINFOID").Value))
+        Dim entered As New List(Of String)
+        Do While Not info.EOF
+            entered.Add(CStr(info.Fields(0).Value) & "=" & If(TypeOf info.Fields(1).Value Is DBNull, "", CStr(info.Fields(1).Value)))
+            info.MoveNext()
+        Loop
+        Assert.Equal({"Laser=", "Room=B12", "Word="}, entered)
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERMESSAGES WHERE SENTTO = ? AND MESSAGE = ?", s.Main.UserId, "Job No " & CStr(job.Fields("iJOBNO").Value) & " has been logged for you and will be Assigned and Prioritised shortly."))
+    End Sub
+
+    ' Runs a control's On... method, as the control does on the user's key or click.
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim t = target.GetType()
+        Dim m As MethodInfo = Nothing
+        While m Is Nothing
+            m = t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        End While
+        m.Invoke(target, {e})
+    End Sub
+
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
     ' Interaction when another user did.
     <Fact>
