@@ -159,6 +159,14 @@ Namespace SqlServerStandIn
                     Dim j = sql.IndexOf("*/", i + 2, StringComparison.Ordinal)
                     i = If(j < 0, sql.Length, j + 2)
                     sb.Append(" "c)
+                ElseIf c = "0"c AndAlso (nx = "x"c OrElse nx = "X"c) AndAlso (i = 0 OrElse Not (Char.IsLetterOrDigit(sql(i - 1)) OrElse sql(i - 1) = "_"c)) Then
+                    ' a binary constant 0x... is PostgreSQL's bytea of those bytes
+                    Dim j = i + 2
+                    Do While j < sql.Length AndAlso Uri.IsHexDigit(sql(j)) : j += 1 : Loop
+                    Dim hex = sql.Substring(i + 2, j - i - 2)
+                    sb.Append(ChrW(1) & lits.Count & ChrW(2))
+                    lits.Add("decode('" & If(hex.Length Mod 2 = 1, "0", "") & hex & "', 'hex')")
+                    i = j
                 ElseIf c = "?"c Then
                     n += 1
                     sb.Append("@p" & n)
@@ -185,6 +193,16 @@ Namespace SqlServerStandIn
                                                                                                                    Dim a = lits(CInt(m.Groups(2).Value)), id = Ident(a.Substring(1, a.Length - 2).Replace("''", "'"))
                                                                                                                    Return If(a(0) = "'"c AndAlso Regex.IsMatch(s, "\bAS\s+" & Regex.Escape(id) & "(?!\w)", Opt), id, m.Value)
                                                                                                                End Function, Opt)
+            ' ORDER BY t.col after a UNION sorts by the first SELECT's item t.col [AS name], as SQL Server takes it
+            ' (PostgreSQL sorts a union only by an output name or position)
+            Dim uo = Regex.Match(s, "\bORDER\s+BY\b([^();]*)$", Opt), un = Regex.Match(s, "\bUNION\b", Opt)
+            If uo.Success AndAlso un.Success AndAlso un.Index < uo.Index AndAlso s.Substring(0, un.Index).Split("("c).Length = s.Substring(0, un.Index).Split(")"c).Length Then
+                Dim first = s.Substring(0, un.Index)
+                s = s.Substring(0, uo.Groups(1).Index) & Regex.Replace(uo.Groups(1).Value, "(\w+)\.(\w+)", Function(m)
+                                                                                                    Dim a = Regex.Match(first, "\b" & Regex.Escape(m.Value) & "\s+AS\s+(""[^""]*""|\w+)", Opt)
+                                                                                                    Return If(a.Success, a.Groups(1).Value, m.Groups(2).Value)
+                                                                                                End Function)
+            End If
             s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
             ' a number run into a word (SYSID=12AND ...) ends before it, as SQL Server reads it
             s = Regex.Replace(s, "(?<![\w.""])(\d+(\.\d+)?)(?=[A-Za-z_])", "$1 ")
@@ -292,7 +310,7 @@ Namespace SqlServerStandIn
         ' PostgreSQL takes neither. Such a literal (of lits, set aside in s) becomes that whole datetime in
         ' col = '...' (<>, <, >, <=, >= too) and as the value of col in INSERT INTO t [(cols)] VALUES (...) or
         ' SELECT ..., where col is a datetime column of a table that s names; '' meeting a whole-number column
-        ' (listed as #col) is 0 there.
+        ' (listed as #col) is 0 there, as is '' AS col in a UNION for such a column or a bit one (?col).
         Private Shared Sub Dated(s As String, lits As List(Of String), dates As Dictionary(Of String, List(Of String)))
             Dim fix = Sub(v As String, whole As Boolean)
                           Dim m = Regex.Match(v, "^\s*\x01(\d+)\x02\s*$")
@@ -312,6 +330,13 @@ Namespace SqlServerStandIn
                 Dim col = m.Groups(1).Value.ToLowerInvariant()
                 If cols.Contains(col) OrElse cols.Contains("#" & col) Then fix(m.Groups(3).Value, cols.Contains("#" & col))
             Next
+            ' '' AS col in a UNION, col a bit or whole-number column: the union takes the column's type, where '' is 0
+            If Regex.IsMatch(s, "\bUNION\b", Opt) Then
+                For Each m As Match In Regex.Matches(s, "(\x01\d+\x02)\s+AS\s+""?(\w+)", Opt)
+                    Dim col = m.Groups(2).Value.ToLowerInvariant(), k = CInt(m.Groups(1).Value.Trim(ChrW(1), ChrW(2)))
+                    If lits(k) = "''" AndAlso (cols.Contains("?" & col) OrElse cols.Contains("#" & col)) Then lits(k) = If(cols.Contains("?" & col), "false", "0")
+                Next
+            End If
             For Each m As Match In Regex.Matches(s, "\bINSERT\s+INTO\s+([\w""]+\.)*""?(\w+)""?\s*(\(([^()]*)\))?\s*(VALUES\s*\(|SELECT\b)", Opt)
                 If Not dates.TryGetValue(m.Groups(2).Value.ToLowerInvariant(), c) Then Continue For
                 Dim e As Integer, vals = Args(s, m.Index + m.Length, e)
@@ -323,7 +348,7 @@ Namespace SqlServerStandIn
             Next
         End Sub
 
-        ' table -> its columns in order, a datetime column by name, a whole-number one as #name and any other as
+        ' table -> its columns in order, a datetime column by name, a whole-number one as #name, a bit one as ?name and any other as
         ' "" (for Dated), read from
         ' the catalog views of tsql.sql when first needed, again after a CREATE or ALTER TABLE
         Private Shared ReadOnly datetimes As New Dictionary(Of String, Dictionary(Of String, List(Of String)))
@@ -334,7 +359,7 @@ Namespace SqlServerStandIn
             End SyncLock
             d = New Dictionary(Of String, List(Of String))
             Try
-                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE WHEN c.xtype = 61 THEN lower(c.name)::text WHEN c.xtype IN (48, 52, 56, 127) THEN '#' || lower(c.name) ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
+                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE WHEN c.xtype = 61 THEN lower(c.name)::text WHEN c.xtype IN (48, 52, 56, 127) THEN '#' || lower(c.name) WHEN c.xtype = 104 THEN '?' || lower(c.name) ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
                     Do While r.Read()
                         If Not d.ContainsKey(r.GetString(0)) Then d(r.GetString(0)) = New List(Of String)
                         d(r.GetString(0)).Add(r.GetString(1))

@@ -92,6 +92,7 @@ CREATE OR REPLACE FUNCTION isnull(boolean, text) RETURNS boolean LANGUAGE sql IM
 CREATE OR REPLACE FUNCTION isnull(timestamp, text) RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT coalesce($1, tsql_datetime($2))';
 CREATE OR REPLACE FUNCTION isnull(citext, integer) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2::text::citext)';
 CREATE OR REPLACE FUNCTION isnull(citext, text) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2::citext)';
+CREATE OR REPLACE FUNCTION isnull(integer, text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, nullif(trim($2), '''')::integer, 0)';
 CREATE OR REPLACE FUNCTION len(text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim($1))';
 CREATE OR REPLACE FUNCTION round(double precision, integer) RETURNS double precision LANGUAGE sql IMMUTABLE AS 'SELECT round($1::numeric, $2)::double precision';
 CREATE OR REPLACE FUNCTION year(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(year FROM $1)::integer';
@@ -138,6 +139,8 @@ CREATE OR REPLACE FUNCTION datepart(unit text, d timestamp) RETURNS integer LANG
 CREATE OR REPLACE FUNCTION datename(unit text, d timestamp) RETURNS text LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE tsql_unit(unit) WHEN 'month' THEN to_char(d, 'FMMonth') WHEN 'weekday' THEN to_char(d, 'FMDay')
     ELSE datepart(unit, d)::text END $$;
+-- (of a date written as a string, which SQL Server reads as a datetime there)
+CREATE OR REPLACE FUNCTION datename(unit text, d text) RETURNS text LANGUAGE sql STABLE AS 'SELECT datename(unit, tsql_datetime(d))';
 -- the styles of CONVERT(type, date, style) (SqlServer.vb makes it CAST(tsql_style(date, style) AS type))
 CREATE OR REPLACE FUNCTION tsql_style(d timestamp, style integer) RETURNS text LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE style
