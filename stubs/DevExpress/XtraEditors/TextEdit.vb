@@ -202,7 +202,8 @@ Namespace DevExpress.XtraEditors
             For Each eb In p.Buttons
                 If Not ShowsButton(eb) Then Continue For
                 Dim face = eb.Face()
-                Dim btn As New Button With {.Text = face, .Image = eb.Image, .Enabled = eb.Enabled AndAlso Not p.ReadOnly, .TabStop = False,
+                ' (a read-only editor's own buttons still click; a read-only drop-down does not open)
+                Dim btn As New Button With {.Text = face, .Image = eb.Image, .Enabled = eb.Enabled AndAlso Not (p.ReadOnly AndAlso TypeOf Me Is PopupBaseEdit), .TabStop = False,
                     .Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right), .FlatStyle = FlatStyle.System}
                 btn.Width = If(eb.Width > 0, eb.Width, Math.Max(20, TextRenderer.MeasureText(face, Font).Width + 10))
                 Dim this = eb
