@@ -268,7 +268,7 @@ CREATE TABLE [dbo].[agORDERSERVICESCHED] (
 GO
 CREATE TABLE [dbo].[agORDERTYPETABLES] (
   [sFIELD] nvarchar(255) NULL, [sIDFIELD] nvarchar(255) NULL, [sORDERTYPEFIELD] nvarchar(255) NULL,
-  [sTABLENAME] nvarchar(255) NULL)
+  [sTABLEDESC] nvarchar(255) NULL, [sTABLENAME] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[agPDASCREENS] (
   [SYSPDASCREENS] int NULL, [bSHOWPRODTYPES] bit NULL, [sSCREEN] nvarchar(255) NULL)
@@ -293,7 +293,7 @@ CREATE TABLE [dbo].[agPOLINEINVDIFFREASONS] (
 GO
 CREATE TABLE [dbo].[agPROMOCODES] (
   [SYSPROMOCODES] int NULL, [bENABLED] bit NULL, [dEND] datetime NULL, [dSTART] datetime NULL,
-  [iDATEADD] int NULL, [iDATEMOD] int NULL, [iUSERADD] int NULL, [iUSERMOD] int NULL, [sCODE] nvarchar(255) NULL,
+  [iDATEADD] datetime NULL, [iDATEMOD] datetime NULL, [iUSERADD] int NULL, [iUSERMOD] int NULL, [sCODE] nvarchar(255) NULL,
   [sDESC] nvarchar(max) NULL, [sPROMOTYPE] int NULL, [sVALUE] float NULL, [sVALUETYPE] int NULL)
 GO
 CREATE TABLE [dbo].[agPROMOPRODS] (
