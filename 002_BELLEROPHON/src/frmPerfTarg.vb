@@ -301,8 +301,16 @@ Public Class frmPerfTarg
         Dim sSQL As String
         If cbType.Text = "Division" Then
             Dim iDivisionId As Integer = s3GBCode.GetID("sysID", "s3STAFFDIVISIONS", "Division = '" + Replace(cbSub.Text, "'", "''") + "'", myDad)
+            Dim myComm As New OleDb.OleDbCommand
+            myComm.Connection = myDad.myOleConnection
             For i = 1 To retval
                 sSQL = "INSERT INTO s3DIVISIONTARGETS (SYSID, NAME, YEAR, PERDIOD, TARGETPERC, TARGETCURR, DIVISION) VALUES (" & s3GBCode.GetNewSeed(myDad) & ", '" & s3GBCode.CheckString(txtTarName.Text) & "','" & Replace(cbFinYear.Text, "'", "''") & "','" & i & "','" & myRow.Item(i) & "','" & myTotals.Item(i) & "','" & iDivisionId & "')"
+                myComm.CommandText = sSQL
+                Try
+                    myComm.ExecuteScalar()
+                Catch ex As Exception
+                    s3GBCode.cMsgBoxOK("OK", "Error adding target", "Error", True, True)
+                End Try
             Next
         ElseIf cbType.Text = "Sub Division" Then
             ' Nothing is saved for a sub-division target.

@@ -22,6 +22,17 @@ Public MustInherit Class AnalysisHrItSteps
         Return cmd.Execute()
     End Function
 
+    ' Rows of a query, each row's columns joined with "|".
+    Protected Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
+        Dim rs = Sql(text, values)
+        Dim l As New List(Of String)
+        Do While Not rs.EOF
+            l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(k) CStr(rs.Fields(k).Value))))
+            rs.MoveNext()
+        Loop
+        Return l
+    End Function
+
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
     Protected Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = title).ToList()
@@ -67,13 +78,26 @@ Public MustInherit Class AnalysisHrItSteps
         Next
     End Sub
 
-    ' A member of staff as Staff/Users saves one, in a department, with a user of the same id when
-    ' asked (the jobs alert the user a job is given to), else user 0 as that screen writes.
+    ' A member of staff as Staff/Users saves one, in a department and the division shipped with the
+    ' first user, with a user of the same id (of the customer type shipped with it) when asked (the
+    ' jobs alert the user a job is given to), else user 0 as that screen writes.
     Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
-        If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1)
-        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, If(user, id, 0), forename.ToUpper(), forename, surname, department, "True", "False", custServ.ToString(), "")
+        If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL, DEFAULTSCREEN, CUSTTYPE) VALUES (?, ?, ?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1, 1, 1)
+        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, ROLE, DIVISION, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, SALESMANAGER, RETAILOUTLET, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            id, If(user, id, 0), forename.ToUpper(), forename, surname, "", "System", department, "True", "False", custServ.ToString(), "False", 0, "")
     End Sub
+
+    ' Opens System Options afresh from the application menu and clicks one of its items; gives the
+    ' screen of type T it opened.
+    Protected Function SystemOption(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() item(m).PerformClick())
+        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
+    End Function
 
     ' A Customer Services call as the Log saves it.
     Protected Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
@@ -371,15 +395,24 @@ Public Class AnalysisHrItJobs
         Assert.Same(s.Main, f.myDad)
     End Sub
 
-    ' Performance Targets spreads a target over the periods and saves it for a member of staff; a
-    ' target with no name is refused.
+    ' Staff/Users on a new database lists the first user with no message, as that screen writes a
+    ' member of staff and a user; clicking the row shows the user's name, access level and customer type.
+    <Fact>
+    Public Sub StaffAndUsersListsTheFirstUser()
+        Dim f As frmStaffAndUser = Nothing
+        Assert.Empty(s.Saying(Sub() f = SystemOption(Of frmStaffAndUser)(Function(m) m.bbiStaff)))
+        Dim admin = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(r) CStr(f.gvStaff.GetRowCellValue(r, "UserName")) = "ADMIN")
+        Assert.Equal({"System", "Administrator", "System", "Administration", "10", "System"},
+                     {"Forename", "Surname", "Division", "Dept", "Lvl", "CustType"}.Select(Function(c) CStr(f.gvStaff.GetRowCellValue(admin, c))))
+        Assert.Empty(s.Saying(Sub() f.gvStaff.FocusedRowHandle = admin))
+        Assert.Equal({"ADMIN", "10", "System", "admin"}, {f.txtUserName.Text, f.cboxAccess.Text, f.cboxCustType.Text, f.txtPassword.Text})
+    End Sub
+
+    ' Performance Targets spreads a target over the periods and saves it for a member of staff (the
+    ' first user, in the division it ships with); a target with no name is refused.
     <Fact>
     Public Sub PerformanceTargetsSavesAnIndividualsTarget()
         AddPeriods("s3ACCOUNTPERIODS", 970000)
-        ' a member of staff who is a user, in a division, as Staff/Users saves them
-        Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL) VALUES (?, ?, ?, ?, ?)", 970100, "SID", "", "True", 1)
-        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, DIVISION, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            970101, 970100, "SID", "Sid", "Seller", 1, "RETAIL", "True", "True", "False", "")
         Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
         Assert.Equal(Today.Year.ToString(), f.cbFinYear.Text)
         Assert.Equal({"You need to enter a target name"}, s.Saying(Sub() f.SimpleButton1.PerformClick()))
@@ -392,16 +425,35 @@ Public Class AnalysisHrItJobs
         s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
         Assert.Equal({"100", "1000"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
         s.Boxes.Run(Sub() f.cbType.Text = "Individual")
-        s.Boxes.Run(Sub() f.cbSub.Text = "Sid Seller")
+        Assert.Contains("System Administrator", f.cbSub.Properties.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+        s.Boxes.Run(Sub() f.cbSub.Text = "System Administrator")
         Assert.Empty(s.Saying(Sub() f.SimpleButton2.PerformClick()))
-        Dim rs = Sql("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push")
-        Dim rows As New List(Of String)
-        Do While Not rs.EOF
-            rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(k) CStr(rs.Fields(k).Value))))
-            rs.MoveNext()
-        Loop
         Dim y = Today.Year.ToString()
-        Assert.Equal({"1|60|600|970101|RETAIL|" & y, "2|40|400|970101|RETAIL|" & y, "3|0|0|970101|RETAIL|" & y}, rows)
+        Assert.Equal({"1|60|600|1|System|" & y, "2|40|400|1|System|" & y, "3|0|0|1|System|" & y},
+                     Rows("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push"))
+    End Sub
+
+    ' Performance Targets saves a target of type Division, the type it opens on, for a division
+    ' entered under Divisions/Customer Types: a row a period.
+    <Fact>
+    Public Sub PerformanceTargetsSavesADivisionsTarget()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim d = SystemOption(Of frmCustTypes)(Function(m) m.bbiDivisions)
+        d.txtDivName.Text = "North"
+        d.txtDivCode.Text = "NO"
+        Assert.Empty(s.Saying(Sub() Invoke(d.btnAddNewDiv, "OnClick", EventArgs.Empty)))
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        Assert.Equal("Division", f.cbType.Text)
+        f.txtTarName.Text = "North push"
+        f.TextEdit1.Text = "2000"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 25))
+        Assert.Contains("North", f.cbSub.Properties.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+        s.Boxes.Run(Sub() f.cbSub.Text = "North")
+        Assert.Empty(s.Saying(Sub() f.SimpleButton2.PerformClick()))
+        Dim y = Today.Year.ToString()
+        Assert.Equal({"1|25|500|North|" & y, "2|0|0|North|" & y},
+                     Rows("SELECT t.PERDIOD, t.TARGETPERC, t.TARGETCURR, d.DIVISION, t.YEAR FROM s3DIVISIONTARGETS t JOIN s3STAFFDIVISIONS d ON d.SYSID = t.DIVISION WHERE t.NAME = ? AND t.PERDIOD <= 2 ORDER BY t.PERDIOD", "North push"))
     End Sub
 
     ' Intake Analysis totals the divisions set up in Report Admin: a division grouped by customer
@@ -420,13 +472,7 @@ Public Class AnalysisHrItJobs
         Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
         Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
         ' Report Admin, from System Options
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-        s.Boxes.Run(Sub() m.bbiReportAdmin.PerformClick())
-        Dim a = Session.Find(Of frmIntakeAnalysisAdmin)(m.xtcSystem.SelectedTabPage)
+        Dim a = SystemOption(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
         Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
         a.cbDivision.SelectedItem = "Intake"
         a.cbGrouping.SelectedItem = "Customer Type"
