@@ -152,6 +152,7 @@ Partial Public Class frmHRCalendar
         frmDetail.TopLevel = False
         frmDetail.Dock = DockStyle.Fill
         frmDetail.myDad = myDad
+        frmDetail.myMum = Me
         frmDetail.blnNew = True
         frmDetail.Visible = True
         Dim MyTab As New DevExpress.XtraTab.XtraTabPage

@@ -204,7 +204,7 @@ Partial Public Class frmHRStaffDetail
       'get phone numbers from table
       myPhoneTable.Clear()
       mySQLString = "SELECT * FROM agHRSTAFFECONT WHERE sSTAFFID='" & _
-                    Replace(myStaffID.ToString, "'", "''") & "'"
+                    Replace(myStaffID, "'", "''") & "'"
 
       Dim myAdapter As New System.Data.OleDb.OleDbDataAdapter(mySQLString, myDad.myOleConnection)
       myAdapter.Fill(myPhoneTable)

@@ -548,12 +548,43 @@ Public Class HrJobs
         cal.gridViewStaff.FocusedRowHandle = Enumerable.Range(0, cal.gridViewStaff.RowCount).Single(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name")) = name)
     End Sub
 
+    ' A new member of staff, as HR's staff screen makes one: New, the names and a department, Apply
+    ' (the ID box left empty, as it may be), then the page closed (a double-click on its tab). Gives
+    ' the member's details screen.
+    Private Function NewStaff(ByVal forename As String, ByVal surname As String) As frmHRStaffDetail
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Assert.Empty(s.Saying(Sub() cal.bttnStaffNew.PerformClick()))
+        Assert.Equal("New", staff.tabStaff.SelectedTabPage.Text)
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        d.txtForename.Text = forename
+        d.txtSurname.Text = surname
+        d.comboDeptGen.SelectedItem = "Administration"
+        Assert.Empty(s.Saying(Sub() d.bttnApplyGeneral.PerformClick()))
+        Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
+        Return d
+    End Function
+
+    ' HR's staff screen makes a new member of staff: New then Apply writes the member, their HR
+    ' details (no ID entered) and their first week's hours, and puts them on the staff list.
+    <Fact>
+    Public Sub StaffNewThenApplyAddsAMember()
+        Dim d = NewStaff("Nina", "Newstart")
+        Dim id = d.myStaffID
+        Assert.NotNull(id)
+        Assert.Equal({"Nina|Newstart|Administration|True"}, Rows("SELECT s.FORENAME, s.SURNAME, p.DEPARTMENT, s.ENABLED FROM s3STAFF s JOIN s3STAFFDEPARTMENTS p ON p.SYSID = s.DEPARTMENT WHERE s.STAFFID = ?", id))
+        Assert.Equal({"|" & Today.ToString("MM/dd/yyyy")}, Rows("SELECT sUNIQUEID, CONVERT(varchar(10), dSTART, 101) FROM agHRSTAFFDETAIL WHERE sSTAFFID = ?", id))
+        Assert.Equal({"1"}, Rows("SELECT iWEEK FROM agHRSTAFFHOURS WHERE sSTAFFID = ?", id))
+        Dim cal = d.myMum
+        Assert.Contains("Nina Newstart", Enumerable.Range(0, cal.gridViewStaff.RowCount).Select(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name"))))
+    End Sub
+
     ' HR opens each screen of its ribbon (staff, maintenance, scheduling, correspondence,
     ' overview) without a message; the staff screen lists the staff, and the schedule's pages load
     ' as they are chosen.
     <Fact>
     Public Sub HROpensItsScreens()
-        AddStaff(950001, "Harriet", "Resources", 1, False)
+        NewStaff("Harriet", "Resources")
         ' (the program keeps this tab for the session: once closed it does not open again)
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         For Each b In {hr.barbttnStaff, hr.barbttnMaint, hr.barbttnSched, hr.barbttnCorr, hr.barbttnOverview}
@@ -577,15 +608,15 @@ Public Class HrJobs
     ' brought forward, not opened twice.
     <Fact>
     Public Sub StaffViewOpensAMembersDetails()
-        AddStaff(950011, "Vera", "Viewer", 1, False)
-        AddStaff(950012, "Dan", "Double", 1, False)
+        Dim vera = NewStaff("Vera", "Viewer").myStaffID
+        NewStaff("Dan", "Double")
         Dim staff As frmHRStaff = Nothing
         Dim cal = StaffList(staff)
         Assert.True(cal.Visible)
         Choose(cal, "Vera Viewer")
         Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
         Assert.Equal("Vera Viewer", staff.tabStaff.SelectedTabPage.Text)
-        Assert.Equal("VERA", Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage).myStaffID)
+        Assert.Equal(vera, Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage).myStaffID)
         Dim list = cal.gridStaff.Controls.OfType(Of DataGridView)().First()
         Choose(cal, "Dan Double")
         Assert.Empty(s.Saying(Sub() Invoke(list, "OnDoubleClick", EventArgs.Empty)))
@@ -602,7 +633,7 @@ Public Class HrJobs
     ' program says so, stops the reader and keeps the member's print row with no thumb.
     <Fact>
     Public Sub NewPrintWithNoSensorSavesNoThumb()
-        AddStaff(950021, "Fay", "Finger", 1, False)
+        Dim fay = NewStaff("Fay", "Finger").myStaffID
         Dim staff As frmHRStaff = Nothing
         Dim cal = StaffList(staff)
         Choose(cal, "Fay Finger")
@@ -616,7 +647,7 @@ Public Class HrJobs
         Assert.Equal("New Print", d.bttnInsert.Text)
         Assert.False(d.bttnCancelPrint.Visible)
         Assert.True(IsDBNull(d.gridviewPrint.GetRowCellValue(0, "Print")))
-        Dim rs = Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", "FAY")
+        Dim rs = Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", fay)
         Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 

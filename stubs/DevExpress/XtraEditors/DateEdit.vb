@@ -94,9 +94,11 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ' A value that is no date (empty, DBNull) gives the null date: Properties.NullDate, else Date.MinValue.
         Public Property DateTime As Date
             Get
                 Dim d = AsDate(EditValue)
+                If d Is Nothing Then d = AsDate(Properties.NullDate)
                 Return If(d Is Nothing, Date.MinValue, CDate(d))
             End Get
             Set(value As Date)

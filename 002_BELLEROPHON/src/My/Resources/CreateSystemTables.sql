@@ -115,7 +115,7 @@ CREATE TABLE [dbo].[agHRSTAFFDETAIL] (
   [sERELATIONSHIP] nvarchar(255) NULL, [sHOMEPHONE] nvarchar(255) NULL, [sLOGGEDBY] nvarchar(255) NULL,
   [sMOBILEPHONE] nvarchar(255) NULL, [sNINUMBER] nvarchar(255) NULL, [sNOTES] nvarchar(max) NULL,
   [sPOSTCODE] nvarchar(255) NULL, [sSALARYRATE] nvarchar(255) NULL, [sSTAFFID] nvarchar(255) NULL,
-  [sTIME] nvarchar(255) NULL, [sTITLE] nvarchar(255) NULL, [sUNIQUEID] int NULL)
+  [sTIME] nvarchar(255) NULL, [sTITLE] nvarchar(255) NULL, [sUNIQUEID] nvarchar(255) NULL)
 GO
 CREATE TABLE [dbo].[agHRSTAFFECONT] (
   [SYSHRSTAFFECONT] int NULL, [iNUMBER] int NULL, [sDESC] nvarchar(max) NULL, [sSTAFFID] nvarchar(255) NULL)
