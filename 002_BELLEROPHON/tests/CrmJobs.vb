@@ -1,5 +1,6 @@
 ' Jobs of the CRM trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it: the
-' C.R.M group's CRM Customers (with the buttons of its customer screen) and Campaigns.
+' C.R.M group's CRM Customers (with the buttons of its customer screen) and Campaigns, and System
+' Options > Events.
 Public Class CrmJobs
     Implements IClassFixture(Of CrmSession)
     Private ReadOnly s As CrmSession
@@ -204,6 +205,48 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
         Assert.Equal("Call back", v.txtTaskName.Text)
         Assert.Equal("Ask about the order", v.txtTaskNotes.Text)
+    End Sub
+
+    ' Opens System Options > Events afresh, as a user opens it from the application menu.
+    Private Function Events() As frmEvents
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiCRMEvents.PerformClick())
+        Return Session.Find(Of frmEvents)(m.xtcSystem.SelectedTabPage)
+    End Function
+
+    ' System Options > Events: an event on a new Trade customer, with the Call back task, made on the
+    ' screen (Add); CRM Customers then saves a Trade customer and the event's action is written for it.
+    ' Amended later (the event picked in the list, End User, Update), it acts on End User customers.
+    <Fact>
+    Public Sub EventsActOnANewCustomerOfTheirType()
+        Dim f = Events()
+        Assert.Equal({"s3CUSTOMER", "s3ORDERS", "s3POMAIN"}, f.cbTable.Properties.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+        f.txtEventName.Text = "New trade customer"
+        s.Boxes.Run(Sub() f.cbTable.SelectedItem = "s3CUSTOMER")
+        f.cbAction.SelectedItem = "Insert"
+        f.cbType.SelectedItem = "Trade"
+        f.ListBoxControl2.SelectedItem = "Call back"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton3.PerformClick()))
+        Assert.Equal("The trigger NEWTRADES3CUSTOMER has now been created. On the INSERT command for the table S3CUSTOMER for type TRADE", f.LabelControl13.Text)
+        Dim eventId = Function() CInt(Sql("SELECT sysEventID FROM agEvents WHERE sEventName = ?", "New trade customer").Fields(0).Value)
+        Dim first = eventId()
+        Assert.Equal("Call back", CStr(Sql("SELECT a.sTaskName FROM agTaskEvents e JOIN agTaskAdmin a ON a.sysTaskAdmin = e.sysTaskID WHERE e.sysEventID = ?", first).Fields(0).Value))
+        Dim actions = Function(c As frmCusts) Sql("SELECT ieventID FROM agEventAction WHERE iCustID = ?", CInt(c.lblSYSID.Text))
+        Assert.Equal(first, CInt(actions(NewCustomer("Event Co", "Trade")).Fields(0).Value))
+
+        f = Events()
+        f.GridView1.FocusedRowHandle = 0
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdEvents.Controls(0), {EventArgs.Empty}))
+        Assert.Equal({"NewTrades3CUSTOMER", "Trade"}, {f.txtTrigName.Text, f.cbType.Text})
+        f.cbType.SelectedItem = "End User"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton5.PerformClick()))
+        Assert.StartsWith("The trigger NEWENDUSERS3CUSTOMER has now been created.", f.LabelControl13.Text)
+        Assert.True(actions(NewCustomer("Trade Two", "Trade")).EOF)
+        Assert.Equal(eventId(), CInt(actions(NewCustomer("Home Two", "End User")).Fields(0).Value))
     End Sub
 
     ' Campaigns is a beta screen: the program opens it only for three server names of its own.

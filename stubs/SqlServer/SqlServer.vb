@@ -284,8 +284,84 @@ Namespace SqlServerStandIn
                 Next
                 s = "SELECT tsql_procedure('" & proc.Groups(2).Value.Replace("'", "''") & "', ARRAY[" & String.Join(", ", types) & "]::text[], $tsql$" & body & "$tsql$)"
             End If
+            s = Objects(s)
             If dates IsNot Nothing Then Dated(s, lits, dates)
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
+        End Function
+
+        ' The objects of SQL Server that PostgreSQL keeps otherwise, in s as the rewrites above leave it.
+        ' INFORMATION_SCHEMA.TABLES is read from sys.information_schema_tables (tsql.sql: the tables named as
+        ' their DDL spelt them, compared without regard to case). CREATE TRIGGER name ON table {AFTER | FOR}
+        ' INSERT | UPDATE | DELETE AS body becomes a PL/pgSQL function name() and a trigger of that name on
+        ' table that runs it once a statement, the statement's rows being the tables inserted and deleted. In
+        ' body DECLARE @v [AS] type makes a variable ("@v"), SELECT @v = x, ... [FROM ...] and SET @v = x set
+        ' it, IF x takes the next statement or BEGIN ... END block, and INSERT runs as it is. DROP TRIGGER
+        ' name drops that function, and so the trigger.
+        Private Shared Function Objects(s As String) As String
+            s = Regex.Replace(s, "\bINFORMATION_SCHEMA\s*\.\s*TABLES\b", "sys.information_schema_tables", Opt)
+            s = Regex.Replace(s, "\bDROP\s+TRIGGER\s+([\w.""]+)", "DROP FUNCTION $1() CASCADE", Opt)
+            ' (a trigger's INSERT AS and DELETE AS may have met the rewrites above of INSERT t and DELETE t)
+            Dim m = Regex.Match(s, "^\s*CREATE\s+TRIGGER\s+([\w.""]+)\s+ON\s+([\w.""]+)\s+(AFTER|FOR)\s+(INSERT|UPDATE|DELETE)\s+((INTO|FROM)\s+)?AS\b(.*?)[\s;]*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not m.Success Then Return s
+            ' what pattern finds in text outside brackets and "names"
+            Dim outside = Function(text As String, pattern As String)
+                              Dim r As New List(Of Match), depth = 0
+                              For Each t As Match In Regex.Matches(text, """[^""]*""|[()]|" & pattern, RegexOptions.IgnoreCase)
+                                  depth += If(t.Value = "(", 1, If(t.Value = ")", -1, 0))
+                                  If depth = 0 AndAlso t.Value <> ")" AndAlso t.Value(0) <> """"c Then r.Add(t)
+                              Next
+                              Return r
+                          End Function
+            Dim vars = Function(text As String) Regex.Replace(text, "@(\w+)", Function(v) """@" & v.Groups(1).Value.ToLowerInvariant() & """")
+            ' the statements one by one (T-SQL needs no ";" between them; the rewrites above may have put one)
+            Dim body = m.Groups(7).Value, parts As New List(Of String), start = 0
+            For Each t In outside(body, "\b(DECLARE|SELECT|SET|IF|BEGIN|END|INSERT)\b|;")
+                If body.Substring(start, t.Index - start).Trim() <> "" Then parts.Add(body.Substring(start, t.Index - start).Trim())
+                start = t.Index + If(t.Value = ";", 1, 0)
+            Next
+            If body.Substring(start).Trim() <> "" Then parts.Add(body.Substring(start).Trim())
+            Dim decls As New StringBuilder(), k = 0, nl = ControlChars.Lf
+            Dim stmt As Func(Of String) = Nothing
+            stmt = Function()
+                       Dim p = parts(k), w = Regex.Match(p, "^\w+").Value.ToUpperInvariant(), r = ""
+                       k += 1
+                       If w = "DECLARE" Then
+                           decls.Append(Regex.Replace(vars(p), "^DECLARE\s+(""@\w+"")\s+(AS\s+)?", "$1 ", RegexOptions.IgnoreCase) & ";" & nl)
+                       ElseIf w = "BEGIN" Then
+                           Do While k < parts.Count AndAlso Not parts(k).Equals("END", StringComparison.OrdinalIgnoreCase)
+                               r &= stmt()
+                           Loop
+                           k += 1
+                       ElseIf w = "IF" Then
+                           r = "IF " & vars(p.Substring(2).Trim()) & " THEN" & nl & stmt() & "END IF;" & nl
+                       ElseIf w = "SET" Then
+                           r = Regex.Replace(vars(p), "^SET\s+(""@\w+"")\s*=", "$1 :=", RegexOptions.IgnoreCase) & ";" & nl
+                       ElseIf w = "SELECT" AndAlso Regex.IsMatch(p, "^SELECT\s+@\w+\s*=", RegexOptions.IgnoreCase) Then
+                           ' SELECT @a = x, @b = y [FROM ...] -> SELECT x, y INTO "@a", "@b" [FROM ...]
+                           Dim list = p.Substring(6), from = outside(list, "\bFROM\b"), into As New List(Of String), values As New List(Of String)
+                           If from.Count > 0 Then list = list.Substring(0, from(0).Index)
+                           Dim items = outside(list, ","), i = 0
+                           For Each item In items.Select(Function(c) c.Index).Concat({list.Length})
+                               Dim a = Regex.Match(list.Substring(i, item - i), "^\s*(@\w+)\s*=(.*)$", RegexOptions.Singleline)
+                               into.Add(vars(a.Groups(1).Value))
+                               values.Add(vars(a.Groups(2).Value.Trim()))
+                               i = item + 1
+                           Next
+                           r = "SELECT " & String.Join(", ", values) & " INTO " & String.Join(", ", into) & " " & vars(p.Substring(6 + list.Length)) & ";" & nl
+                       Else
+                           r = vars(p) & ";" & nl
+                       End If
+                       Return r
+                   End Function
+            Dim code As New StringBuilder()
+            Do While k < parts.Count
+                code.Append(stmt())
+            Loop
+            Dim name = m.Groups(1).Value, ev = m.Groups(4).Value.ToUpperInvariant()
+            Dim rows = If(ev = "INSERT", "NEW TABLE AS inserted", If(ev = "DELETE", "OLD TABLE AS deleted", "NEW TABLE AS inserted OLD TABLE AS deleted"))
+            Return "CREATE FUNCTION " & name & "() RETURNS trigger LANGUAGE plpgsql AS $tsql$" & nl & "DECLARE" & nl & decls.ToString() & "BEGIN" & nl & code.ToString() &
+                   "RETURN NULL;" & nl & "END $tsql$;" & nl & "CREATE TRIGGER " & Regex.Replace(name, "^.*\.", "") & " AFTER " & ev & " ON " & m.Groups(2).Value &
+                   " REFERENCING " & rows & " FOR EACH STATEMENT EXECUTE FUNCTION " & name & "()"
         End Function
 
         ' SQL Server reads '' as 1900-01-01 and a time alone as that time on 1900-01-01 where it meets a datetime;

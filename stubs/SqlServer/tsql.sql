@@ -219,3 +219,10 @@ CREATE OR REPLACE FUNCTION object_id(name text) RETURNS integer LANGUAGE sql STA
 CREATE OR REPLACE VIEW dbo.sysobjects AS SELECT * FROM sys.sysobjects;
 CREATE OR REPLACE VIEW dbo.syscolumns AS SELECT * FROM sys.syscolumns;
 GRANT SELECT ON sys.types, sys.sysobjects, sys.syscolumns, sys.sysindexkeys TO PUBLIC;
+-- INFORMATION_SCHEMA.TABLES as SQL Server gives it: the program's tables and views, named as their DDL spelt them
+-- and compared without regard to case (SqlServer.vb reads INFORMATION_SCHEMA.TABLES from this view)
+CREATE OR REPLACE VIEW sys.information_schema_tables AS
+  SELECT current_database()::sysname AS table_catalog, 'dbo'::sysname AS table_schema, name AS table_name,
+    (CASE xtype WHEN 'V' THEN 'VIEW' ELSE 'BASE TABLE' END)::citext AS table_type
+  FROM sys.sysobjects;
+GRANT SELECT ON sys.information_schema_tables TO PUBLIC;

@@ -325,6 +325,7 @@ Public Class frmEvents
 
                 txtEventName.Text = rw("Event Name")
                 txtTrigName.Text = rs.Fields("Trigger Name").Value
+                triggerName = txtTrigName.Text
 
                 If rs.Fields("Ord Monitor").Value.ToString.Length > 0 Then
                     If rs.Fields("Ord Monitor").Value = "New Order" Then

@@ -69,7 +69,7 @@ CREATE TABLE [dbo].[agTaskparent] (
   [sysParentTask] int NULL, [sysTaskAdmin] int NULL)
 GO
 CREATE TABLE [dbo].[agTriggerInfo] (
-  [Action] nvarchar(255) NULL, [Created] datetime NULL, [custType] int NULL, [ordmon] nvarchar(255) NULL,
+  [Action] nvarchar(255) NULL, [Created] datetime NULL, [custType] nvarchar(255) NULL, [ordmon] nvarchar(255) NULL,
   [sTriggerName] nvarchar(255) NULL, [sysEventID] int NULL, [systriggerid] int NULL,
-  [tblName] nvarchar(255) NULL, [tblType] int NULL)
+  [tblName] nvarchar(255) NULL, [tblType] nvarchar(255) NULL)
 GO
