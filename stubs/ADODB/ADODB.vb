@@ -1,7 +1,8 @@
 ' Stand-in for ADODB (Microsoft ActiveX Data Objects, a COM library not to be had here): hands
 ' every statement to PostgreSQL through Npgsql and the SQL Server stand-in (stubs/SqlServer).
 ' A Recordset holds all its rows. RecordCount is their number, but -1 for a forward-only cursor
-' (the default, and Command.Execute's) on the server side, as ADO gives it.
+' (the default, and Command.Execute's) on the server side, as ADO gives it. Update writes back to the
+' row it read (an updatable Recordset's, one of a lock type other than read-only, knows where each is).
 ' Errors come as COMException with the server's message, as ADO's do.
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -304,6 +305,7 @@ Namespace ADODB
         Private sql As String
         Private pos As Integer
         Private counted As Boolean
+        Private located As Boolean
 
         Public Property ActiveConnection As Object Implements _Recordset.ActiveConnection
         Public Property CursorLocation As CursorLocationEnum
@@ -329,22 +331,38 @@ Namespace ADODB
             conn = TryCast(Me.ActiveConnection, Connection)
             If conn Is Nothing Then Throw Err("The connection cannot be used to perform this operation. It is either closed or invalid in this context.")
             sql = CStr(Source)
+            ' an updatable recordset of a table's rows also reads where each row is (its ctid, after the
+            ' fields), so that Update writes the row it read; a statement that cannot give it is read as it is
+            Dim table = Regex.Match(sql, "^\s*SELECT\s+(?!DISTINCT\b).*?\s(?=FROM\s+([\w.\[\]""]+)(\s+(AS\s+)?(?!(WHERE|INNER|LEFT|RIGHT|FULL|CROSS|JOIN|ORDER|GROUP|UNION)\b)(\w+))?)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            located = LockType > LockTypeEnum.adLockReadOnly AndAlso table.Success AndAlso table.Value.Count(Function(c) c = "("c) = table.Value.Count(Function(c) c = ")"c)
             Dim loaded As New List(Of Object())
+            Dim read = Sub(text As String)
+                           loaded.Clear()
+                           Using c = TSql.Command(conn.Session, text, values, conn.CommandTimeout), r = c.ExecuteReader()
+                               Do While r.FieldCount = 0 AndAlso r.NextResult()
+                               Loop
+                               Dim n = r.FieldCount - If(located, 1, 0)
+                               Fields.List.Clear()
+                               Dim names = TSql.Names(conn.Session, sql, Enumerable.Range(0, n).Select(Function(i) r.GetName(i)).ToArray())
+                               For i = 0 To n - 1
+                                   Fields.List.Add(New Field(Me, i, names(i)))
+                               Next
+                               Do While r.Read()
+                                   Dim row(r.FieldCount - 1) As Object
+                                   r.GetValues(row)
+                                   loaded.Add(row)
+                               Loop
+                           End Using
+                       End Sub
             Try
-                Using c = TSql.Command(conn.Session, sql, values, conn.CommandTimeout), r = c.ExecuteReader()
-                    Do While r.FieldCount = 0 AndAlso r.NextResult()
-                    Loop
-                    Fields.List.Clear()
-                    Dim names = TSql.Names(conn.Session, sql, Enumerable.Range(0, r.FieldCount).Select(Function(i) r.GetName(i)).ToArray())
-                    For i = 0 To r.FieldCount - 1
-                        Fields.List.Add(New Field(Me, i, names(i)))
-                    Next
-                    Do While r.Read()
-                        Dim row(r.FieldCount - 1) As Object
-                        r.GetValues(row)
-                        loaded.Add(row)
-                    Loop
-                End Using
+                If located Then
+                    Try
+                        read(sql.Insert(table.Length, ", " & If(table.Groups(5).Success, table.Groups(5).Value, table.Groups(1).Value) & ".ctid::text "))
+                    Catch ex As PostgresException
+                        located = False
+                    End Try
+                End If
+                If Not located Then read(sql)
             Catch ex As Exception
                 Throw Err(ex)
             End Try
@@ -424,7 +442,8 @@ Namespace ADODB
         End Sub
 
         ' writes the fields set since the last Update back into the row of the statement's first table,
-        ' found by that table's primary key if the recordset holds it, else by all the row's old values
+        ' found by that table's primary key if the recordset holds it, else by where it was read (see Open),
+        ' else by all the row's old values
         Public Sub Update()
             Dim row = Current()
             If changed.Count = 0 Then Return
@@ -443,7 +462,8 @@ Namespace ADODB
                     End Using
                 End Using
                 Dim where = Fields.List.FindAll(Function(f) keys.Contains(f.Name.ToLowerInvariant()))
-                If where.Count = 0 OrElse where.Count <> keys.Count Then where = Fields.List.FindAll(Function(f) Not TypeOf row(Fields.List.IndexOf(f)) Is Byte())
+                Dim byKey = where.Count > 0 AndAlso where.Count = keys.Count
+                If Not byKey Then where = If(located, New List(Of Field), Fields.List.FindAll(Function(f) Not TypeOf row(Fields.List.IndexOf(f)) Is Byte()))
                 Dim values As New List(Of Object), sets As New List(Of String), conds As New List(Of String)
                 For Each kv In changed
                     values.Add(kv.Value)
@@ -453,9 +473,15 @@ Namespace ADODB
                     values.Add(row(Fields.List.IndexOf(f)))
                     conds.Add(Quote(f.Name) & " IS NOT DISTINCT FROM @p" & values.Count)
                 Next
-                Using c As New NpgsqlCommand("UPDATE " & name & " SET " & String.Join(", ", sets) & " WHERE " & String.Join(" AND ", conds), conn.Session)
+                If Not byKey AndAlso located Then
+                    values.Add(row(row.Length - 1))
+                    conds.Add("ctid = @p" & values.Count & "::tid")
+                End If
+                Using c As New NpgsqlCommand("UPDATE " & name & " SET " & String.Join(", ", sets) & " WHERE " & String.Join(" AND ", conds) & " RETURNING ctid::text", conn.Session)
                     TSql.Bind(c, values)
-                    c.ExecuteNonQuery()
+                    Dim moved = c.ExecuteScalar()
+                    If moved Is Nothing AndAlso Not byKey AndAlso located Then Throw Err("Row cannot be located for updating. Some values may have been changed since it was last read.")
+                    If located Then row(row.Length - 1) = moved
                 End Using
             Catch ex As Exception
                 Throw Err(ex)
