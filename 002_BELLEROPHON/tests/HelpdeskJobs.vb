@@ -1,7 +1,8 @@
 Imports System.Reflection
 
 ' Jobs of the Help Desk trial's menu (see ../shared/notes/jobs.md), each opened as a user opens it:
-' the User Options, Reporting and Help Desk groups, the application menu and the main window's own.
+' the User Options, Reporting and Help Desk groups, the application menu and the main window's own
+' (with System Options' screens where a job needs what they enter).
 Public Class HelpdeskJobs
     Implements IClassFixture(Of HelpdeskSession)
     Private ReadOnly s As HelpdeskSession
@@ -26,6 +27,15 @@ Public Class HelpdeskJobs
         Dim page = s.Open(group, item)
         Assert.Equal(item, page.Text)
         Return page
+    End Function
+
+    ' Opens System Options afresh from the application menu and returns the menu.
+    Private Function SysMenu() As mySysMenu
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
 
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
@@ -92,47 +102,124 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
     End Sub
 
-    ' Report Creation Tool: New, then Save As with a name, keeps the new report's layout in agREPORTS.
-    <Fact>
-    Public Sub ReportCreationToolSavesANewReport()
-        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
-        Dim tools = Session.Find(Of ToolStrip)(f.designPanel)
-        Dim button = Function(caption As String) tools.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = caption)
-        s.Boxes.Run(Sub() button("New").PerformClick())
-        ' the Save As dialog, answered as a user does: a name, then Save
+    ' The Report Creation Tool's toolbar button of that caption.
+    Private Shared Function ToolButton(ByVal f As frmReports2, ByVal caption As String) As ToolStripItem
+        Return Session.Find(Of ToolStrip)(f.designPanel).Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = caption)
+    End Function
+
+    ' Save As, the dialog answered as a user does (a name, then Save; Yes to overwrite); gives what
+    ' the boxes said.
+    Private Function SaveAs(ByVal f As frmReports2, ByVal name As String) As List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.OfType(Of frmReportDialog)().Where(Function(x) x.Visible).ToList()
                                    t.Stop()
-                                   d.txtReport.Text = "Open jobs"
-                                   d.bttnAction.PerformClick()
+                                   d.txtReport.Text = name
+                                   s.Boxes.Run(Sub() d.bttnAction.PerformClick())
                                Next
                            End Sub
         t.Start()
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() button("Save As").PerformClick())
-        t.Stop()
+        Try
+            Return s.Saying(Sub() ToolButton(f, "Save As").PerformClick())
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' Report Creation Tool: New, then Save As with a name, keeps the new report's layout in agREPORTS;
+    ' Save As over that name, Yes to overwrite, then keeps the layout as since edited (a label put on
+    ' it) in its place.
+    <Fact>
+    Public Sub ReportCreationToolSavesANewReportAndOverIt()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        Dim said = SaveAs(f, "Open jobs")
         ' (the designer stand-in has no designer host, so the field list cannot be refreshed and
         ' says "There was an error refreshing the field list.")
-        Assert.Equal("Report Saved Successfully", s.Boxes.Said.Last())
-        Assert.DoesNotContain("There was an error saving the query to the database", s.Boxes.Said.Skip(n))
+        Dim refresh = "There was an error refreshing the field list."
+        Assert.Equal({"Report Saved Successfully"}, said.Where(Function(x) x <> refresh))
         Assert.Equal("Open jobs", f.lblReportName.Text)
-        Dim rs = Sql("SELECT iREPORT, sFROM FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
-        Assert.False(rs.EOF OrElse IsDBNull(rs.Fields("iREPORT").Value))
+        Dim saved = Function() Sql("SELECT iREPORT FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Assert.False(saved().EOF OrElse IsDBNull(saved().Fields("iREPORT").Value))
+        Dim detail As New DevExpress.XtraReports.UI.DetailBand With {.Name = "Detail"}
+        detail.Controls.Add(New DevExpress.XtraReports.UI.XRLabel With {.Name = "lblWeek", .Text = "Week 12"})
+        f.designPanel.Report.Bands.Add(detail)
+        said = SaveAs(f, "Open jobs")
+        Assert.Equal({"The File Open jobs already exists. Overwrite?", "Report Saved Successfully"}, said.Where(Function(x) x <> refresh))
+        Dim rs = saved()
+        Assert.Contains("Week 12", Text.Encoding.UTF8.GetString(DirectCast(rs.Fields("iREPORT").Value, Byte())))
+        rs.MoveNext()
+        Assert.True(rs.EOF)
     End Sub
 
-    ' Show Reports (hidden by the trial; opened behind the gate by its link): a report the user
-    ' loaded into the report store and gave to a report group of theirs, run from Group Reports
-    ' with the date pickers and a customer type, then exported from the viewer to a file.
+    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
+    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
+                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Open")
+                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
+                                   ok.PerformClick()
+                                   name.Text = file
+                                   ok.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(All(Of T)(c))
+        Next
+        Return found
+    End Function
+
+    ' The row of a grid whose column holds text.
+    Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
+        Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
+    End Function
+
+    ' Report Store (System Options, which the trial hides) imports a report file (Import New Report,
+    ' its file dialog), makes a report group, and gives the group the report and the user; Show
+    ' Reports (hidden by the trial too; opened behind the gate by its link) then runs it from Group
+    ' Reports with the date pickers and a customer type, and it is exported from the viewer to a file.
     <Fact>
-    Public Sub ShowReportsRunsAndExportsAGroupReport()
-        Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rSYSTEM, iRUNCOUNT, rREPORT) VALUES (?, ?, 'False', 0, decode('00', 'hex'))", 900401, "Jobs by type")
-        Sql("INSERT INTO agREPORTSTOREGROUPS (SYSREPORTSTOREGROUPS, vGROUPNAME) VALUES (?, ?)", 900402, "Help Desk")
-        Sql("INSERT INTO agREPORTSTOREREPORTS (SYSREPORTSTOREREPORTS, iREPSTOREID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900403, 900401, 900402)
-        Sql("INSERT INTO agREPORTSTOREUSERS (SYSREPORTSTOREUSERS, iUSERID, SYSREPORTSTOREGROUPS) VALUES (?, ?, ?)", 900404, s.Main.UserId, 900402)
+    Public Sub ShowReportsRunsAndExportsAnImportedReport()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "HelpdeskJobs " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim report = IO.Path.Combine(folder, "Jobs by type.rpt")
+        IO.File.WriteAllText(report, "Jobs by type")
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
+        Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
+        Assert.Empty(WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
+        IO.Directory.Delete(folder, True)
+        Dim id = CInt(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Jobs by type"), "ID"))
+        Assert.Equal("Jobs by type", Text.Encoding.ASCII.GetString(DirectCast(Sql("SELECT rREPORT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields(0).Value, Byte())))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() store.xtcReports.SelectedTabPage = store.xtpRepGroups)
+        store.btnCreateGroup.Text = "Help Desk"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() press.Invoke(store.btnCreateGroup, {store.btnCreateGroup.Properties.Buttons(0)}))
+        store.gvReportGroups.FocusedRowHandle = RowOf(store.gvReportGroups, "Group Name", "Help Desk")
+        store.gvUsers.SetRowCellValue(RowOf(store.gvUsers, "Name", "System Administrator"), "Tick", True)
+        s.Boxes.Run(Sub() store.btnAssignUsersToGroup.PerformClick())
+        s.Boxes.Run(Sub() store.XtraTabControl1.SelectedTabPage = store.XtraTabPage2)
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Jobs by type"), "Tick", True)
+        s.Boxes.Run(Sub() store.btnAssignRepsToGroup.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+
         Dim link = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().Single(Function(g) g.Caption = "Reporting").ItemLinks.
             Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = "Show Reports")
-        Dim n = s.Boxes.Said.Count
+        n = s.Boxes.Said.Count
         Dim onClicked = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() onClicked.Invoke(s.Main.nbcMain, {link}))
         Dim f = Session.Find(Of frmShowReports)(s.Main.xtcMain.SelectedTabPage)
@@ -149,7 +236,7 @@ Public Class HelpdeskJobs
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.xtcReports.SelectedTabPage)
         Assert.Equal({"@START=03/01/2024", "@TYPE=TRADE"}, viewer.ParameterFieldInfo.Cast(Of CrystalDecisions.Shared.ParameterField)().
             Where(Function(p) p.Name <> "@END").Select(Function(p) p.Name & "=" & CStr(p.CurrentValues(0).Value)))
-        Assert.Equal("1", CStr(Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", 900401).Fields("iRUNCOUNT").Value))
+        Assert.Equal("1", CStr(Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields("iRUNCOUNT").Value))
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Jobs by type " & Guid.NewGuid().ToString("N") & ".pdf")
         DirectCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
         Try
@@ -199,20 +286,62 @@ Public Class HelpdeskJobs
         Return Enumerable.Range(0, jobs.gridviewJobs.RowCount).Where(Function(i) CStr(jobs.gridviewJobs.GetRowCellValue(i, "Job Desc")) = desc).DefaultIfEmpty(-1).First()
     End Function
 
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' Bob Brown, a second user of the department, entered as a user enters him (once): a division and a
+    ' customer type (System Options > Divisions/Customer Types), Bob on Staff/Users (Save New) with a
+    ' user of his own (Create User, Save User), then added to the department on the Help Desk's
+    ' Maintenance page (Add User). Gives his staff SYSID.
+    Private Function SecondUser() As Integer
+        Dim bob = Function() Sql("SELECT h.iSTAFFSYSID FROM agHELPDESKUSERS h JOIN s3STAFF st ON st.SYSID = h.iSTAFFSYSID WHERE st.SURNAME = ?", "Brown")
+        If Not bob().EOF Then Return CInt(bob().Fields(0).Value)
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
+        Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
+        types.txtDivName.Text = "Service"
+        types.txtDivCode.Text = "SV"
+        s.Boxes.Run(Sub() Click(types.btnAddNewDiv))
+        types.txtCustName.Text = "Contract"
+        types.txtCustCode.Text = "CT"
+        types.cboxCustDivision.SelectedItem = "Service"
+        s.Boxes.Run(Sub() Click(types.btnAddNewCust))
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() Click(staff.btnClear))
+        staff.txtForename.Text = "Bob"
+        staff.txtSurname.Text = "Brown"
+        staff.cboxDivision.SelectedItem = "Service"
+        staff.cboxDept.SelectedItem = "Administration"
+        s.Boxes.Run(Sub() Click(staff.btnSaveNewStaff))
+        s.Boxes.Run(Sub() staff.bbiCreateUser.PerformClick())
+        staff.txtPassword.Text = "bob"
+        staff.cboxAccess.SelectedItem = "1"
+        staff.cboxCustType.SelectedItem = "Contract"
+        s.Boxes.Run(Sub() Click(staff.btnSaveUser))
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tabpageDeptMaint)
+        maint.GridView1.FocusedRowHandle = RowOf(maint.GridView1, "Surname", "Brown")
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() maint.bttnAddUser.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Contains("Bob Brown", Enumerable.Range(0, maint.gvDeptUsers.RowCount).Select(Function(i) CStr(maint.gvDeptUsers.GetRowCellValue(i, "Name"))))
+        Return CInt(bob().Fields(0).Value)
+    End Function
+
     ' Help Desk: a job logged for a customer (once without an assignee, which Add refuses), later
     ' given to another user of the department with a new status, then completed: Update, the
     ' boxes, Save Changes, OK. The completed job gets its close date and leaves the list.
     <Fact>
     Public Sub HelpDeskAssignsMovesOnAndClosesACustomersJob()
+        Dim bob = SecondUser()
         Dim page = OpenFresh("Help Desk", "Help Desk")
         Dim cs = Session.Find(Of frmCustServ)(page)
         Dim jobs = Session.Find(Of frmCustServJobs)(page)
         AddCustomer(900101, 77, "Bolt Ltd", "2 Mill Rd")
-        ' a second user of the department, as Maintenance's Add User writes it
-        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iUSERID = ?", s.Main.UserId).Fields("iDEPTID").Value)
-        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900110, "BB", "Bob", "Brown")
-        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900111, "Bob", "Brown", dept, 0, "BB", 900110, "False")
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         jobs.radiogroupRequest.SelectedIndex = 1
@@ -243,10 +372,11 @@ Public Class HelpdeskJobs
         jobs.comboboxStatus.SelectedItem = "BEING ACTIONED"
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
-        ' (with no mail server set up, nor an address for Bob, the emails are not sent)
-        Assert.Equal({"Save Changes To Job?", "Error sending Confirmation email to Bolt Ltd.", "Bob Brown doesn't have an Email Address."}, s.Boxes.Said.Skip(n))
+        ' (with no mail server nor help desk address set up, the emails are not sent)
+        Assert.Equal({"Save Changes To Job?", "Error sending Confirmation email to Bolt Ltd.", "Error sending Assignment email to Bob Brown."},
+                     s.Boxes.Said.Skip(n).Select(Function(x) x.Split({Environment.NewLine}, StringSplitOptions.None)(0)))
         Assert.Equal("New", cs.barbttnNew.Caption)
-        Assert.Equal("900110", CStr(saved("iASSIGNEDTO")))
+        Assert.Equal(bob, CInt(saved("iASSIGNEDTO")))
         Assert.Equal("BEING ACTIONED", CStr(Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
         Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
 
@@ -282,29 +412,33 @@ Public Class HelpdeskJobs
         Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
     End Sub
 
-    ' Help Desk's Management page counts each user's jobs for the period: here Carl's job still
-    ' open and past its date, and his job completed today on time.
+    ' Help Desk's Management page counts each user's jobs for the period: here two more of Bob's,
+    ' one still open and past its date, one completed today on time.
     <Fact>
     Public Sub HelpDeskManagementCountsEachUsersJobs()
-        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
-        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME) VALUES (?, ?, ?, ?)", 900301, "CC", "Carl", "Cole")
-        Sql("INSERT INTO agHELPDESKUSERS (SYSHELPDESKUSERS, sFORENAME, sSURNAME, iDEPTID, iUSERID, sSTAFFID, iSTAFFSYSID, bCHGESTCOMPDATES) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900302, "Carl", "Cole", cs.myDeptID, 0, "CC", 900301, "False")
+        Dim bob = SecondUser()
+        Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
+        Dim counts = Function()
+                         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+                         Dim n = s.Boxes.Said.Count
+                         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
+                         Assert.Empty(s.Boxes.Said.Skip(n))
+                         Dim m = DirectCast(cs.tbMain.TabPages(3).Controls(0), frmCustServManagement)
+                         Dim row = RowOf(m.GridView1, "Name", "Bob Brown")
+                         Return cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))).ToList()
+                     End Function
+        Dim before = counts()
+        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iSTAFFSYSID = ?", bob).Fields(0).Value)
         Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
         For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
             Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
-                "VALUES (?, ?, 900301, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Carl''s job')",
-                j(0), j(1), j(3), day(0), j(0), cs.myDeptID, j(2), day(0))
+                "VALUES (?, ?, ?, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Bob''s job')",
+                j(0), j(1), bob, j(3), day(0), j(0), dept, j(2), day(0))
         Next
         ' (as Help Desk's Save Changes sets the close date of a completed job)
         Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(3))
-        Assert.Empty(s.Boxes.Said.Skip(n))
-        Dim m = DirectCast(cs.tbMain.TabPages(3).Controls(0), frmCustServManagement)
-        Dim row = Enumerable.Range(0, m.GridView1.RowCount).Single(Function(i) CStr(m.GridView1.GetRowCellValue(i, "Name")) = "Carl Cole")
-        Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
-        Assert.Equal({1, 2, 1, 1, 0}, cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))))
+        Dim after = counts()
+        Assert.Equal({1, 2, 1, 1, 0}, Enumerable.Range(0, cols.Length).Select(Function(i) after(i) - before(i)))
     End Sub
 
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.
@@ -354,8 +488,9 @@ Public Class HelpdeskJobs
                                   End Function).ToList()
         Assert.Equal({"Staff and Users", "User and Group Security", "Currency Maint.", "Divisions/Customer Types", "Sales Outlets",
                       "Company Information", "Lookup Maintenance", "System Keys"}, opened)
-        ' (Staff/Users says "Error Populating Users List." once: the first user has no customer type.)
-        Assert.Equal({"Error Populating Users List."}, s.Boxes.Said.Skip(n))
+        ' (Staff/Users says "Error Populating Users List." when its list opens on the first user, who has
+        ' no customer type; the list may open on another.)
+        Assert.All(s.Boxes.Said.Skip(n), Sub(x) Assert.Equal("Error Populating Users List.", x))
     End Sub
 
     ' The menu's Close Current, Close All But Current and Close All Main Tabs close the tabs they
