@@ -415,7 +415,7 @@ Partial Public Class frmSalesNew
     End Function
 
 
-    Private Sub btnLUOutlets_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnLUOutlets_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLUOutlets.Click
         Dim iDum As Long = 0
 
         Dim sSQL As String = ""

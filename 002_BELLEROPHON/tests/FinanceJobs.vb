@@ -45,30 +45,35 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930009, "E", 0, "Exempt", 4, "False")
     End Sub
 
-    Private Sub EnterCustomer(ByVal id As Integer, ByVal name As String)
-        EnterStock()
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, name, "ACC" & id, "True", 930010, s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
-        Dim cols = {"ADDRESS1", "POSTCODE", "INVOICE", "DELIVERY", "HEADOFFICE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
-                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(id + 1), id, "1 Mill Lane", "AB1 2CD", "Y", "Y", "Y"}.Concat(cols.Skip(5).Select(Function(c) CObj(""))).ToArray())
-    End Sub
+    ' An order keyed for a customer added in Customers (NewCustomer, KeyOrder) and taken Live
+    ' through the order status "..." on the day of the route of the session (SharedRoute), then to
+    ' the progress given through the order progress "...". (For a collection of an order given, the
+    ' customer is that order's.) Gives its number.
+    Private Function LiveOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal progress As String = Nothing, Optional ByVal linkOrder As Integer = 0, Optional ByVal more As String() = Nothing) As Integer
+        Dim day = SharedRoute()
+        If linkOrder = 0 Then NewCustomer(customer)
+        Dim f = KeyOrder(customer, custRef, linkOrder, more)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        If progress IsNot Nothing Then Assert.Empty(Picking(Sub() f.btnLUOrderProgress.PerformClick(), progress))
+        Return CInt(f.lblORDERNO.Text.Substring(2))
+    End Function
 
-    ' A live sales order of two lines, as the order screens leave it once despatched: its header,
-    ' its information row and its lines (qty, item, range, colour, handing, list price).
-    Private Function EnterOrder(ByVal id As Integer, ByVal cust As Integer, ByVal progress As Integer, Optional ByVal collection As Boolean = False) As Integer
-        EnterStock()
-        Dim today = Now.ToString("MM/dd/yyyy")
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, SALESOUTLET, INVOICED, LASTUPDATE, LASTUSER, LASTTIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 930007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, id, today, "Kitchen " & id, If(collection, "True", "False"), 930004, 930005, s.Main.UserId, today)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, 930002, 2, 930004, 930005, 930006, 150)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id, 930003, 1, 930004, 930005, 930006, 90)
-        Return id
+    ' A live order of Cole Homes that the tests which only read it share (LiveOrder, made once).
+    Private Shared coleOrder As Integer
+    Private Function SharedOrder() As Integer
+        If coleOrder = 0 Then coleOrder = LiveOrder("Cole Homes", "Kitchen 4")
+        Return coleOrder
+    End Function
+
+    ' The route the orders of the session go live on: EnterRoute's, four weeks ahead, keyed once.
+    Private Shared routeDay As Date
+    Private Function SharedRoute() As Date
+        If routeDay = Nothing Then
+            EnterRoute("Granite", Today.AddDays(28))
+            routeDay = Today.AddDays(28)
+        End If
+        Return routeDay
     End Function
 
     ' A report the user loaded into the report store (any file: the viewer shows what it asks for).
@@ -76,23 +81,26 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rREPORT) VALUES (?, ?, decode('00', 'hex'))", id, name)
     End Sub
 
-    ' Invoices lists the despatched order; Show Invoice gives the order's invoice; Set as Invoiced
-    ' on the ticked order marks it invoiced (with nothing ticked the program says so).
+    ' Invoices lists the despatched order (keyed, made live and despatched through the order
+    ' screen) for its delivery date; Show Invoice gives the order's invoice; Set as Invoiced on the
+    ' ticked order marks it invoiced (with nothing ticked the program says so).
     <Fact>
     Public Sub InvoicesShowsAndSetsAnOrderInvoiced()
-        EnterCustomer(931000, "Acme Kitchens")
-        Dim ord = EnterOrder(931010, 931000, CInt(s3GBCode.cnstDESPATCHED))
+        Dim ord = LiveOrder("Acme Kitchens", "Kitchen 3", "Despatched")
         EnterReport(931020, "INVOICE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
+        f.dtpTo.Value = SharedRoute()
+        f.dtpFrom.Value = SharedRoute()
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim node = f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
-        Assert.Equal("SO931010 | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
+        Assert.Equal("SO" & ord & " | Acme Kitchens | Showroom (Live Order,Despatched)", node.Text)
         f.tvOrds.SelectedNode = node
         s.Boxes.Run(Sub() f.btnShowInv.PerformClick())
-        Assert.Equal("Single Inv SO931010 ", f.tcInvoice.SelectedTab.Text)
+        Assert.Equal("Single Inv SO" & ord & " ", f.tcInvoice.SelectedTab.Text)
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.tcInvoice.SelectedTab)
-        Assert.StartsWith("{s3ORDERS.SYSID} = 931010 ", viewer.SelectionFormula)
+        Assert.StartsWith("{s3ORDERS.SYSID} = " & ord & " ", viewer.SelectionFormula)
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.SetAsInvoicedToolStripMenuItem.PerformClick())
         Assert.Equal({"Are you sure you want to set all the Ticked Orders as Invoiced?", "No Orders were set as Invoiced as No Orders were Ticked."}, s.Boxes.Said.Skip(n))
@@ -104,13 +112,15 @@ Public Class FinanceJobs
         Assert.Contains("Invoiced)", f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString()).Text)
     End Sub
 
-    ' Credit Notes lists the order for collection keyed today (by order date); Adjustments shows its
+    ' Credit Notes lists the order for collection (of the customer's first order) keyed today (by
+    ' order date); Adjustments shows its
     ' two lines at their net value (2 and 1 at the list price of 100, no discount); a credit on one
     ' line is saved and listed; a second on the same line, and one of no value, are refused.
     <Fact>
     Public Sub CreditNotesCreditsALine()
         NewCustomer("Bell Interiors")
-        Dim ord = CInt(KeyOrder("Bell Interiors", "Kitchen 2", collection:=True).lblORDERNO.Text.Substring(2))
+        Dim first = CInt(KeyOrder("Bell Interiors", "Kitchen 2").lblORDERNO.Text.Substring(2))
+        Dim ord = CInt(KeyOrder("Bell Interiors", "Kitchen 2 return", first).lblORDERNO.Text.Substring(2))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCredit)(s.OpenBehindGate("Finance", "Credit Notes"))
         f.rbOrdDate.Checked = True
@@ -167,12 +177,12 @@ Public Class FinanceJobs
         Assert.Equal("The Route Name you are trying to add already exists.", s.Boxes.Said.Last())
     End Sub
 
-    ' Sales Orders > New Order lists the customer's order of the last days; a double-click (confirmed)
-    ' shows the order with its two lines for amending.
+    ' Sales Orders > New Order lists the customer's live order of the last days (keyed and made live
+    ' through the order screen); a double-click (confirmed) shows the order with its two lines for
+    ' amending.
     <Fact>
     Public Sub SalesOrdersShowsAnOrderWithItsLines()
-        EnterCustomer(933000, "Cole Homes")
-        Dim ord = EnterOrder(933010, 933000, CInt(s3GBCode.cnstONORDER))
+        Dim ord = SharedOrder()
         Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
@@ -183,11 +193,11 @@ Public Class FinanceJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
-        Assert.Equal({"Live Order", "On Order", "3"}, {CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
+        Assert.Equal({"Live Order", "Amend Over", "3"}, {CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
         f.dgOrders.ClearSelection()
         row.Selected = True
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgOrders, {EventArgs.Empty}))
-        Assert.Equal("SO933010", f.lblORDERNO.Text)
+        Assert.Equal("SO" & ord, f.lblORDERNO.Text)
         Dim lines = f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))).ToList()
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and View/Amend this Order?"}, s.Boxes.Said.Skip(n))
         Assert.Equal(2, lines.Count)
@@ -195,15 +205,37 @@ Public Class FinanceJobs
         Assert.Contains("|1|WALL500|", lines(1))
     End Sub
 
-    ' What Purchasing needs of its user: purchasing power on the user's staff record (its staff id a
-    ' number, as the purchasing power's is), an accounting period, a cost centre and an account code
-    ' the user may use; then a supplier who supplies a bought-in stock item, as their screens write them.
+    ' What Purchasing needs of its user: purchasing power, given in System Options > Purchase
+    ' Management (Purchasing opens only for a user who has it: the user found by name, Enter, picked
+    ' in the look-up; a credit limit of 5000 and an annual allowance of
+    ' 50000; Add as New Purchaser, Yes), an accounting period, a cost centre and an account code the
+    ' user may use; then a supplier who supplies a bought-in stock item, as their screens write them.
     Private Shared purchasing As Boolean
     Private Sub EnterPurchasing()
         EnterStock()
         If purchasing Then Return
         purchasing = True
-        Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 934002, 934001, 5000, 50000, "False")
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim menu = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
+        Dim p = Session.Find(Of frmPOManage)(menu.xtcSystem.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        p.txtName.Text = "System Adm"
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.OfType(Of frmGridPicker)().FirstOrDefault(Function(x) x.Visible)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, "Name")) = "System Administrator")
+                               d.btnOK.PerformClick()
+                           End Sub
+        t.Start()
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.txtName, {New KeyEventArgs(Keys.Enter)}))
+        t.Stop()
+        p.txtCreditLimit.Text = "5000"
+        p.txtAnnualAllow.Text = "50000"
+        s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
+        Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
         Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
         Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 934004, 1, s.Main.UserId)
         Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 934005, "4000", "Materials", "True", "False")
@@ -227,15 +259,13 @@ Public Class FinanceJobs
     <Fact>
     Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
-        EnterCustomer(934100, "Dale Builders")
-        AsBuyer(Sub()
-                    NewPurchaseOrder()
-                    AddAuthoriser()
-                    AuthorisePurchaseOrder()
-                    OrderPurchaseOrder()
-                    InvoicePurchaseOrder()
-                    UnOrderPurchaseOrder()
-                End Sub)
+        NewCustomer("Dale Builders")
+        NewPurchaseOrder()
+        AddAuthoriser()
+        AuthorisePurchaseOrder()
+        OrderPurchaseOrder()
+        InvoicePurchaseOrder()
+        UnOrderPurchaseOrder()
     End Sub
 
     ' My PO's lists the buyer's authorised order; Order with no way of sending it ticked is refused,
@@ -343,17 +373,6 @@ Public Class FinanceJobs
         Assert.Equal({"N", "AUT"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
-    ' Runs a step as the buyer: the user's staff record carries the purchasing power's staff id.
-    Private Sub AsBuyer(ByVal stepToRun As Action)
-        Dim staffId = CStr(Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
-        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "934001", s.Main.UserId)
-        Try
-            stepToRun()
-        Finally
-            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
-        End Try
-    End Sub
-
     Private Sub NewPurchaseOrder()
         Dim n = s.Boxes.Said.Count
         Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
@@ -377,69 +396,61 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
         Assert.Equal({"Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
-        Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Dale Builders").Fields(0).Value)
+        Assert.Equal({"934007", cust, "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
-    ' Assign Orders to Routes > Not Assigned lists the live order awaiting delivery and the route
-    ' scheduled next week with its van; Update assigns the order to it (confirmed): it leaves the
-    ' list, is delivered on the route's date and shows under Assigned.
+    ' Assign Orders to Routes > Not Assigned lists the order keyed and put on hold through the order
+    ' status "..." (Live and On Hold orders of no route are listed), and the route of the session
+    ' scheduled with its van; Update assigns the order to it: it leaves the list and is delivered on
+    ' the route's date.
     <Fact>
     Public Sub AssignOrdersPutsAnOrderOnAScheduledRoute()
-        EnterCustomer(935000, "Eden Homes")
-        Dim ord = EnterOrder(935010, 935000, CInt(s3GBCode.cnstAWAITDEL))
-        Sql("UPDATE s3ORDERS SET DELADDID = ? WHERE SYSID = ?", 935001, ord)
-        Dim day = Today.AddDays(7)
-        ' as Manage Routes, Route Schedules and Assign Vans write them: a route, its one-off schedule on
-        ' a day, a van of 20 units on that day's route
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", 935020, "East", "Hull", "True", "False", "False")
-        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 935021, 935020)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            935022, 935021, (CInt(day.DayOfWeek) + 6) Mod 7 + 1, day.ToString("MM/dd/yyyy"), day.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
-        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 935023, 935021, day.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vDRIVER) VALUES (?, ?, ?, ?)", 935024, "Van 1", 20, "Sam")
-        Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 935025, 935020, 935023, 935024)
+        Dim day = SharedRoute()
+        NewCustomer("Eden Homes")
+        Dim o = KeyOrder("Eden Homes", "Kitchen 5")
+        Dim ord = CInt(o.lblORDERNO.Text.Substring(2))
+        s.Boxes.Run(Sub() o.tcNewOrder.SelectedTab = o.tpPricing)
+        Assert.Empty(Picking(Sub() o.btnLUOrderStatus.PerformClick(), "On Hold"))
         Dim m = Session.Find(Of frmDispAssignOrders)(s.OpenBehindGate("Dispatch", "Assign Orders to Routes"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNotAssigned.PerformClick())
         Dim f = Session.Find(Of frmViewUnAssignedOrds)(m.xtcAssignOrders.SelectedTabPage)
-        Dim item = f.lviewOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO935010")
+        s.Boxes.Run(Sub() f.btnRefreshOrders.PerformClick())   ' (the tab may be open from before)
+        f.dtpTo1.Value = day
+        s.Boxes.Run(Sub() f.btnRefreshSchedRoutes.PerformClick())
+        Dim item = f.lviewOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO" & ord)
         Assert.Equal({"Showroom", "Eden Homes", "3"}, {item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text})
-        Dim route = f.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "935023")
-        Assert.Equal({"East", "One Off", "Van 1", "20"}, {route.SubItems(1).Text, route.SubItems(3).Text, route.SubItems(4).Text, route.SubItems(8).Text})
+        Dim route = f.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "Granite")
+        Assert.Equal({"Weekly", "Granite van"}, {route.SubItems(3).Text, route.SubItems(4).Text})
         item.Selected = True
         route.Selected = True
         s.Boxes.Run(Sub() f.btnUpdateOrd.PerformClick())
-        ' (no post code list is loaded, so the order's place is not known and the program asks first)
-        Assert.Equal({"This Order doesn't appear to fit on the Scheduled Route as none of it's Waypoints are close enough." & vbNewLine & "Are you sure you want to Assign it?",
-                      "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List."}, s.Boxes.Said.Skip(n))
-        Assert.DoesNotContain("SO935010", f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal({"Assign this Order with the Selected Scheduled Route?", "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List."}, s.Boxes.Said.Skip(n))
+        Assert.DoesNotContain("SO" & ord, f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
         Assert.Equal(day, CDate(Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
-        Assert.Equal("935023", CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
+        Assert.Equal(route.Text, CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
     End Sub
 
-    ' The order typed as the order screen types it, and put on a route of today's, as Manage Routes,
-    ' Route Schedules and Assign Orders write them (ids from id to id + 4).
-    Private Sub PutOnTodaysRoute(ByVal ord As Integer, ByVal id As Integer, ByVal route As String)
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL3) VALUES (?, ?, ?)", id - 9, ord, 1)
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE) VALUES (?, ?, ?, ?, ?, ?)", id, route, "Bath", "True", "False", "False")
-        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", id + 1, id)
-        Sql("INSERT INTO s3DISPROUTESCHED (SYSID, sROUTEID, sDAYOFWEEK, sSTARTDATE, sENDDATE, sWEEK, sBIWEEK, sMONTH, sQUARTER, sSIXMONTH, sANNUAL, sONEOFF) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id + 1, (CInt(Today.DayOfWeek) + 6) Mod 7 + 1, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), "False", "False", "False", 0, 0, 0, "True")
-        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", id + 3, id + 1, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERSCHEDROUTES (SYSID, oORDERID, oSCHEDROUTEID, iUSERID, dDATETIME) VALUES (?, ?, ?, ?, ?)", id + 4, ord, id + 3, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
-    End Sub
+    ' The week of the route of the session on Deliveries/To Follows and Collection Notes (its Forward
+    ' button a week at a time; the day's tree), its orders refreshed.
+    Private Function RouteDayTree(ByVal f As frmDispNotes, ByVal day As Date) As TreeView
+        s.Boxes.Run(Sub() f.btnThisWeek.PerformClick())   ' (the tab may be open from before)
+        For i = 1 To CInt((day - Today).TotalDays) \ 7
+            s.Boxes.Run(Sub() f.btnForward.PerformClick())
+        Next
+        Return DirectCast(f.Controls.Find("tv" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
+    End Function
 
-    ' Deliveries/To Follows and Collection Notes lists the order's two lines under it on today's
-    ' route; Despatch Items with none ticked says so; with both ticked (confirmed) the lines and the
-    ' order are despatched and the order delivered.
+    ' Deliveries/To Follows and Collection Notes lists the order's two lines under it on its route's
+    ' day (the order made live on the route and awaiting delivery through the order screen); Despatch
+    ' Items with none ticked says so; with both ticked (confirmed) the lines and the order are
+    ' despatched and the order delivered.
     <Fact>
     Public Sub DeliveriesDespatchesTheTickedLinesOfAnOrder()
-        EnterCustomer(940000, "Kent Barns")
-        Dim ord = EnterOrder(940010, 940000, CInt(s3GBCode.cnstAWAITDEL))
-        PutOnTodaysRoute(ord, 940020, "Quay")
+        Dim ord = LiveOrder("Kent Barns", "Kitchen 6", "Awaiting Delivery")
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
-        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
-        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
-        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "Quay").Nodes.Cast(Of TreeNode)().Single()
+        Dim tv = RouteDayTree(f, SharedRoute())
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "Granite").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO" & ord)
         Assert.Equal({"1 WALL500", "2 BASE600"}, order.Nodes.Cast(Of TreeNode)().Select(Function(t) t.Text).OrderBy(Function(t) t))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
@@ -448,25 +459,23 @@ Public Class FinanceJobs
         Next
         s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
         Dim ask = "This will Mark all Ticked Items as Despatched and change the Status/Progress of each Order. Continue?"
-        Assert.Equal({ask, "There are no Items Ticked.", ask, "The Ticked Items have been Marked as Depatched."}, s.Boxes.Said.Skip(n))
-        Assert.Equal({s3GBCode.cnstDESPATCHED, s3GBCode.cnstDESPATCHED}, Enumerable.Range(1, 2).Select(Function(i) CStr(Sql("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", ord + i).Fields(0).Value)))
+        Assert.Equal({ask, "There are no Items Ticked.", ask, "There are Items Ticked on Days in the Future. Is This Correct?", "The Ticked Items have been Marked as Depatched."}, s.Boxes.Said.Skip(n))
+        Assert.Equal("2", CStr(Sql("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ? AND sDETPROG = ?", ord, s3GBCode.cnstDESPATCHED).Fields(0).Value))
         Dim rs = Sql("SELECT ORDSTATUS, ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord)
         Assert.Equal({s3GBCode.cnstDELIVERED, s3GBCode.cnstDESPATCHED}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
-    ' Deliveries/To Follows and Collection Notes lists the order to be collected today under
-    ' [Collections]; Print Collection Notes with none ticked says so; with it ticked it prints its
+    ' Deliveries/To Follows and Collection Notes lists the order for collection (of the customer's live
+    ' order) under [Collections] on its collection day (the order screen sets it 28 days after the delivery date picked when it
+    ' went live); Print Collection Notes with none ticked says so; with it ticked it prints its
     ' collection note (no printer here: the note is written to a file).
     <Fact>
     Public Sub CollectionNotesPrintsTheNoteOfAnOrderCollectedToday()
-        EnterCustomer(941000, "Lark Homes")
-        Dim ord = EnterOrder(941010, 941000, CInt(s3GBCode.cnstAWAITDEL), collection:=True)
-        Sql("UPDATE s3ORDERINFO SET sCOLLECTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)   ' (as the order screen's collection date)
+        Dim ord = LiveOrder("Lark Homes", "Kitchen 7 return", "Awaiting Delivery", LiveOrder("Lark Homes", "Kitchen 7"))
         EnterReport(941020, "COLNOTE")
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
-        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
-        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
-        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "[Collections]").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO941010")
+        Dim tv = RouteDayTree(f, SharedRoute().AddDays(28))
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "[Collections]").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO" & ord)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
         order.Checked = True
@@ -475,25 +484,20 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
         Dim ask = "Print Collection Notes for the Ticked Orders to Default Printer?"
         Assert.Equal({ask, "There are no Purple Collection Orders Ticked.", ask, "The Collection Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
-        Assert.Contains("{s3ORDERS.SYSID} = 941010 ", IO.File.ReadAllText(pdf))
+        Assert.Contains("{s3ORDERS.SYSID} = " & ord & " ", IO.File.ReadAllText(pdf))
     End Sub
 
-    ' Deliveries/To Follows and Collection Notes shows today's route with the order assigned to it;
-    ' Print Delivery Notes with nothing ticked says so; with the order ticked it prints its note
-    ' (no printer here: the note is written to a file).
+    ' Deliveries/To Follows and Collection Notes shows the route's day with the order made live on it
+    ' through the order screen; Print Delivery Notes with nothing ticked says so; with the order
+    ' ticked it prints its note (no printer here: the note is written to a file).
     <Fact>
-    Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnTodaysRoute()
-        EnterCustomer(936000, "Fern Lofts")
-        Dim ord = EnterOrder(936010, 936000, CInt(s3GBCode.cnstAWAITDEL))
-        PutOnTodaysRoute(ord, 936020, "West")
+    Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnItsRoute()
+        Dim ord = LiveOrder("Fern Lofts", "Kitchen 8", "Awaiting Delivery")
         EnterReport(936025, "PRE-DELNOTE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
-        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
-        Dim tv = DirectCast(f.Controls.Find("tv" & Today.DayOfWeek.ToString().Substring(0, 3), True).Single(), TreeView)
-        Dim route = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "West")
-        Dim order = route.Nodes.Cast(Of TreeNode)().Single()
-        Assert.Equal("SO936010", order.Text)
+        Dim tv = RouteDayTree(f, SharedRoute())
+        Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "Granite").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO" & ord)
         s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
         Assert.Equal("There are no Orders Ticked.", s.Boxes.Said.Last())
         order.Checked = True
@@ -502,14 +506,13 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
         Assert.Equal({"Print Delivery Notes for the Ticked Orders to Default Printer?", "There are no Orders Ticked.",
                       "Print Delivery Notes for the Ticked Orders to Default Printer?", "The Delivery Notes for the Ticked Orders were Printed."}, s.Boxes.Said.Skip(n))
-        Assert.Contains("{s3ORDERS.SYSID} = 936010 ", IO.File.ReadAllText(pdf))
+        Assert.Contains("{s3ORDERS.SYSID} = " & ord & " ", IO.File.ReadAllText(pdf))
     End Sub
     ' Factory Order Line Collation: its maintenance page lists the product types for box types;
     ' the order found by its number shows its two lines ready to box.
     <Fact>
     Public Sub FactoryOrderLineCollationShowsAnOrdersLines()
-        EnterCustomer(937000, "Glen Barns")
-        Dim ord = EnterOrder(937010, 937000, CInt(s3GBCode.cnstPACKED))
+        Dim ord = LiveOrder("Glen Barns", "Kitchen 9", "Packed")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmBoxColl)(s.OpenBehindGate("Dispatch", "Factory Order Line Collation"))
         s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
@@ -518,7 +521,7 @@ Public Class FinanceJobs
         f.txtFindOrder.Text = ord.ToString()
         s.Boxes.Run(Sub() f.txtFindOrder.Controls.OfType(Of Button)().First().PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Items for the Order SO937010", f.GroupControl2.Text)
+        Assert.Equal("Items for the Order SO" & ord, f.GroupControl2.Text)
         Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
     End Sub
     ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
@@ -530,39 +533,35 @@ Public Class FinanceJobs
         ' (as the document store's Add writes a document for the supplier)
         Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             934020, "pricelist.pdf", ".pdf", 1, Now.ToString("MM/dd/yyyy H:mm"), s.Main.UserId, "Suppliers", "", "TIMB")
-        AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-                    Dim n = s.Boxes.Said.Count
-                    Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres, menu.bbiSupps}.Select(
-                        Function(b)
-                            s.Boxes.Run(Sub() b.PerformClick())
-                            Return menu.xtcPurchasing.SelectedTabPage.Text
-                        End Function).ToList()
-                    Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres", "Suppliers"}, opened)
-                    Dim supps = Session.Find(Of frmSupps)(menu.xtcPurchasing.SelectedTabPage)
-                    Assert.Equal({"TIMB", "Supplier Documents(1)"}, {supps.txtSuppCode.Text, supps.xtpSuppDocs.Text})
-                    Assert.Empty(s.Boxes.Said.Skip(n))
-                End Sub)
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        Dim n = s.Boxes.Said.Count
+        Dim opened = {menu.bbiOldPOColl, menu.bbiMyPO, menu.bbiAllPO, menu.bbiPurchManage, menu.bbiCostCentres, menu.bbiSupps}.Select(
+            Function(b)
+                s.Boxes.Run(Sub() b.PerformClick())
+                Return menu.xtcPurchasing.SelectedTabPage.Text
+            End Function).ToList()
+        Assert.Equal({"Old PO Collation for History", "My PO's", "All PO's", "Purchase Management", "Cost Centres", "Suppliers"}, opened)
+        Dim supps = Session.Find(Of frmSupps)(menu.xtcPurchasing.SelectedTabPage)
+        Assert.Equal({"TIMB", "Supplier Documents(1)"}, {supps.txtSuppCode.Text, supps.xtpSuppDocs.Text})
+        Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.IsType(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing").Controls(0))
     End Sub
     ' Purchasing > PO Collation opens, without a message, on the live normal orders past their amend
-    ' period that are due today.
+    ' period (as going live leaves them) that are due on the days picked.
     <Fact>
     Public Sub PoCollationListsTheOrdersToBuyFor()
         EnterPurchasing()
-        EnterCustomer(939500, "Oak Homes")
-        Dim ord = EnterOrder(939510, 939500, 3)
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord, ord, 1, 1)
-        AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-                    Dim n = s.Boxes.Said.Count
-                    s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
-                    Assert.Empty(s.Boxes.Said.Skip(n))
-                    Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
-                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())   ' (the tab may be open from before)
-                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939510")
-                    Assert.Equal({"Oak Homes", "Showroom"}, {2, 3}.Select(Function(i) item.SubItems(i).Text))
-                End Sub)
+        Dim ord = SharedOrder()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+        f.dtpTo.Value = SharedRoute()
+        f.dtpFrom.Value = SharedRoute()
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO" & ord)
+        Assert.Equal({"Cole Homes", "Showroom"}, {2, 3}.Select(Function(i) item.SubItems(i).Text))
     End Sub
 
     ' PO Collation, Show Single for the selected order: the bought-in part of its third line (a
@@ -572,9 +571,6 @@ Public Class FinanceJobs
     <Fact>
     Public Sub PoCollationGeneratesThePO()
         EnterPurchasing()
-        EnterCustomer(939600, "Elm Homes")
-        Dim ord = EnterOrder(939610, 939600, 3)
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord, ord, 1, 1)
         For Each part In {({"939620", "BASE900", "Base unit 900", "True"}), ({"939621", "KIT900", "Carcass kit 900", "True"}), ({"939622", "LEG100", "Cabinet leg", "False"})}
             Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", part(0), part(0), part(1), part(2), part(2), 930001, part(3))
         Next
@@ -584,27 +580,27 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             939626, 934007, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
         Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, 934007, 930004, 939622, "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            939613, ord, 939620, 1, 930004, 930005, 930006, 300)
+        EnterSelling()
+        Sellable(939620, 300)
+        Dim ord = LiveOrder("Elm Homes", "Kitchen 11", more:={"BASE900", "1"})
         ' (the supplier's minimum order value, as its screen saves a filled-in box)
         Sql("UPDATE s3SUPPLIERS SET sMINORDVALUE = ? WHERE SYSID = ?", "0", 934007)
         Dim po As String = ""
-        AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-                    s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
-                    Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
-                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
-                    Dim n = s.Boxes.Said.Count
-                    s.Boxes.Run(Sub() f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO939610").Selected = True)
-                    s.Boxes.Run(Sub() f.btnCollate.PerformClick())
-                    Assert.Equal({"Timber Co"}, f.lviewSummary.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-                    s.Boxes.Run(Sub() f.chkItemDelDate.Checked = True)
-                    s.Boxes.Run(Sub() f.btGeneratePO.PerformClick())
-                    Dim said = s.Boxes.Said.Skip(n).ToList()
-                    Assert.Equal("The Requested Delivery Date for the PO will be after or on the same day as the Delivery Date of the Order. Continue with this?", said.First())
-                    Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
-                    po = said.Last().Split(" "c).Last()
-                End Sub)
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
+        Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+        f.dtpTo.Value = SharedRoute()
+        f.dtpFrom.Value = SharedRoute()
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO" & ord).Selected = True)
+        s.Boxes.Run(Sub() f.btnCollate.PerformClick())
+        Assert.Equal({"Timber Co"}, f.lviewSummary.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        s.Boxes.Run(Sub() f.chkItemDelDate.Checked = True)
+        s.Boxes.Run(Sub() f.btGeneratePO.PerformClick())
+        Dim said = s.Boxes.Said.Skip(n).ToList()
+        Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
+        po = said.Last().Split(" "c).Last()
         Dim rs = Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY, s3POMAIN.pSUPPNAME, s3POMAIN.pSTATUS FROM s3POMAIN JOIN s3POLINE ON s3POLINE.pPONO = s3POMAIN.pPONO WHERE s3POMAIN.pPONO = ?", po)
         Assert.Equal({"TC-L1", "4", "934007", "REQ"}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("True", CStr(Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
@@ -665,11 +661,7 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
         Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 939002, "U", "Undrilled")
         For Each st In {930002, 930003}
-            Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
-            Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
-            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
-            Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
-            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, 100, 50)
+            Sellable(st, 100)
         Next
         For Each level In {"2", "4", "5", "6", "7"}
             Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
@@ -677,11 +669,22 @@ Public Class FinanceJobs
         Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
     End Sub
 
+    ' A stock item made one to sell, as Stock Records saves it: published for kitchens, in the
+    ' colour, and (where a price is given) priced in the range.
+    Private Sub Sellable(ByVal st As Integer, Optional ByVal price As Integer = 0)
+        Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
+        Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
+        If price <> 0 Then Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, price, price \ 2)
+    End Sub
+
     ' Sales Orders > New Order > Start New: the customer (added in Customers) found and used for the
     ' invoice and the delivery; the order information picked and saved with the customer's reference
-    ' (for collection when asked); then two stock items added, 2 BASE600 and 1 WALL500, each typed
-    ' and the box left, undrilled. Gives the order screen.
-    Private Function KeyOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal collection As Boolean = False) As frmSalesNew
+    ' (for a collection, with the number of the customer's order it collects, when one is given);
+    ' then two stock items added, 2 BASE600 and 1 WALL500 (and any more given, code and quantity),
+    ' each typed and the box left, undrilled. Gives the order screen.
+    Private Function KeyOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal linkOrder As Integer = 0, Optional ByVal more As String() = Nothing) As frmSalesNew
         EnterSelling()
         Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
@@ -699,17 +702,21 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
-            s.Picking(Sub() b.PerformClick())
+            Picking(Sub() b.PerformClick())
         Next
         f.txtCustRef.Text = custRef
-        f.chkCollection.Checked = collection
+        If linkOrder <> 0 Then   ' (Collection ticked by a click)
+            f.txtLinkOrder.Text = linkOrder.ToString()
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.chkCollection, {EventArgs.Empty}))
+        End If
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
-        For Each code In {"BASE600", "WALL500"}
+        Dim items = {"BASE600", "2", "WALL500", "1"}.Concat(If(more, {})).ToArray()
+        For i = 0 To items.Length - 1 Step 2
             ' (the code typed, the box left: the item is looked up in the order's range and colour)
-            f.txtItem.Text = code
+            f.txtItem.Text = items(i)
             s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
-            f.txtQty.Text = If(code = "BASE600", "2", "1")
+            f.txtQty.Text = items(i + 1)
             f.cboxItemHanding.SelectedItem = "U"
             s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
         Next
@@ -717,17 +724,19 @@ Public Class FinanceJobs
     End Function
 
     ' Runs a step that opens the program's list pickers one after another, and in each takes the
-    ' row of the next text given (OK); gives what the boxes said meanwhile.
+    ' row of the next text given (past the texts given, the row it offers first) (OK); gives what
+    ' the boxes said meanwhile.
     Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
         Dim picked As New List(Of frmPicker)
-        Dim t As New Timer With {.Interval = 200}
+        Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
-                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   If picked.Count < rows.Length Then
+                                       For Each item As ListViewItem In d.lvPicker.Items
+                                           item.Selected = item.Text = rows(picked.Count)
+                                       Next
+                                   End If
                                    picked.Add(d)
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                   Next
                                    d.btOk.PerformClick()
                                Next
                            End Sub
@@ -739,19 +748,14 @@ Public Class FinanceJobs
         End Try
     End Function
 
-    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
-    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF (a new route is for every
-    ' order type); Route Schedules schedules it weekly on that day's weekday for that one week; Add
-    ' Van adds a van of 20 units; Assign Vans puts the van on the scheduled route. The post codes'
-    ' grid references come with the post code list, and the van size with the van sizes kept: no
-    ' screen enters them.
-    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+    ' Manage Routes > Add Route: a route named, with the way points AB1 2CD and AB2 3EF (a new route
+    ' is for every order type), saved. The post codes' grid references come with the post code
+    ' list: no screen enters them.
+    Private Sub KeyRoute(ByVal name As String)
         If CInt(Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
             Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
             Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
-            Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 939040, "7.5 tonne")
         End If
-        Dim n = s.Boxes.Said.Count
         Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
         Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
@@ -764,6 +768,15 @@ Public Class FinanceJobs
             s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
         Next
         s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
+    End Sub
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: the route
+    ' (KeyRoute); Route Schedules schedules it weekly on that day's weekday for that one week; Add
+    ' Van adds a van of 100 units (of a van size the program ships); Assign Vans puts the van on the
+    ' scheduled route.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        Dim n = s.Boxes.Said.Count
+        KeyRoute(name)
         Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
         s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
         sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
@@ -772,13 +785,13 @@ Public Class FinanceJobs
         sched.dtpEndDate.Value = day.AddDays(6)
         DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
         s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
-        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
         Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
         v.txtVanName.Text = name & " van"
         v.cboxVanSize.SelectedIndex = 0
         v.txtVanDistance.Text = "100"
-        v.txtVanCapacity.Text = "20"
+        v.txtVanCapacity.Text = "100"
         s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
         s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
         Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
@@ -795,14 +808,12 @@ Public Class FinanceJobs
 
     ' Sales Orders > New Order keys an order for the customer added in Customers (as above); it is
     ' listed as an enquiry. With a route keyed for its post code four weeks ahead, the order status
-    ' "..." (Live Order) makes it live on the delivery date picked from that route's, the order
-    ' progress "..." (Despatched) marks it despatched, and Invoices lists it for that delivery date
-    ' and shows its invoice.
+    ' "..." (Live Order) makes it live on the delivery date picked from that route's, and books it on
+    ' the route.
     <Fact>
-    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
+    Public Sub SalesOrdersKeysANewOrderAndMakesItLive()
+        Dim day = SharedRoute()
         NewCustomer("Hart Homes")
-        Dim day = Today.AddDays(28)
-        EnterRoute("Granite", day)
         Dim n = s.Boxes.Said.Count
         Dim f = KeyOrder("Hart Homes", "Kitchen 1")
         Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
@@ -826,18 +837,6 @@ Public Class FinanceJobs
                  "JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE o.SYSID = ?", ord)
         Assert.Equal({s3GBCode.cnstLIVEORDER, "Granite"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
         Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
-        Assert.Empty(Picking(Sub() f.btnLUOrderProgress.PerformClick(), "Despatched"))
-        Assert.Equal(s3GBCode.cnstDESPATCHED, CStr(Sql("SELECT ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord).Fields(0).Value))
-        EnterReport(939020, "INVOICE")
-        Dim inv = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
-        inv.dtpTo.Value = day
-        inv.dtpFrom.Value = day
-        s.Boxes.Run(Sub() inv.btnRefresh.PerformClick())
-        Dim node = inv.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
-        Assert.Equal("SO" & ord & " | Hart Homes | Showroom (Live Order,Despatched)", node.Text)
-        inv.tvOrds.SelectedNode = node
-        s.Boxes.Run(Sub() inv.btnShowInv.PerformClick())
-        Assert.StartsWith("{s3ORDERS.SYSID} = " & ord & " ", Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(inv.tcInvoice.SelectedTab).SelectionFormula)
     End Sub
 
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
@@ -845,64 +844,59 @@ Public Class FinanceJobs
     <Fact>
     Public Sub CostCentresAddsACostCentreAndAssignsItToTheBuyer()
         EnterPurchasing()
-        AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-                    s.Boxes.Run(Sub() menu.bbiCostCentres.PerformClick())
-                    Dim f = Session.Find(Of frmPOCostCentres)(menu.xtcPurchasing.SelectedTabPage)
-                    s.Boxes.Run(Sub() f.btnRefreshStaff.PerformClick())   ' (the tab may be open from before)
-                    Dim n = s.Boxes.Said.Count
-                    f.txtCostCode.Text = "GEN"
-                    f.txtCostDesc.Text = "Workshop"
-                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
-                    f.txtCostCode.Text = "WKS"
-                    s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
-                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-                    Dim row = Enumerable.Range(0, f.gvCCodes.RowCount).Single(Function(i) CStr(f.gvCCodes.GetRowCellValue(i, "Code")) = "WKS")
-                    s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
-                    f.gvCCodes.ClearSelection()
-                    f.gvCCodes.SelectRow(row)
-                    s.Boxes.Run(Sub() f.btnAssignCostCode.PerformClick())
-                    Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-                    Dim rs = Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
-                    Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
-                End Sub)
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiCostCentres.PerformClick())
+        Dim f = Session.Find(Of frmPOCostCentres)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefreshStaff.PerformClick())   ' (the tab may be open from before)
+        Dim n = s.Boxes.Said.Count
+        f.txtCostCode.Text = "GEN"
+        f.txtCostDesc.Text = "Workshop"
+        s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+        f.txtCostCode.Text = "WKS"
+        s.Boxes.Run(Sub() f.btnAddNewCost.PerformClick())
+        Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+        Dim row = Enumerable.Range(0, f.gvCCodes.RowCount).Single(Function(i) CStr(f.gvCCodes.GetRowCellValue(i, "Code")) = "WKS")
+        s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+        f.gvCCodes.ClearSelection()
+        f.gvCCodes.SelectRow(row)
+        s.Boxes.Run(Sub() f.btnAssignCostCode.PerformClick())
+        Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
+        Dim rs = Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
+        Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
-    ' Purchasing > Old PO Collation for History lists the live order delivered today; a click on it
-    ' shows its order levels and outlet, and its three lines (the bought-in hinges among them).
+    ' Purchasing > Old PO Collation for History lists the live order awaiting delivery on the day
+    ' picked; a click on it shows its order levels and outlet, and its three lines (the bought-in
+    ' hinges, keyed with the others, among them).
     <Fact>
     Public Sub OldPOCollationShowsAnOrdersLines()
         EnterPurchasing()
-        EnterCustomer(942000, "Moor Homes")
-        Dim ord = EnterOrder(942010, 942000, CInt(s3GBCode.cnstAWAITDEL))
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4)
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord + 4, ord, 1, 1)
-        AsBuyer(Sub()
-                    Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-                    s.Boxes.Run(Sub() menu.bbiOldPOColl.PerformClick())
-                    Dim f = Session.Find(Of frmPOCollation)(menu.xtcPurchasing.SelectedTabPage)
-                    Dim n = s.Boxes.Said.Count
-                    f.dtpFrom.Value = Today
-                    f.dtpTo.Value = Today
-                    s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
-                    Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO942010")
-                    item.Selected = True
-                    ' (a left click on the order)
-                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
-                    s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
-                    Assert.Empty(s.Boxes.Said.Skip(n))
-                    Assert.Equal("Items for SO942010", f.tcFactOrders.SelectedTab.Text)
-                    Assert.Equal({"1.KITCHEN 2. 3.NORMAL 4. 5. 6. 7.", "Showroom"}, {f.txtOrderLevels.Text, f.lblOutlet.Text})
-                    Assert.Equal({"1 WALL500", "2 BASE600", "6 HINGE1"}, f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(t) t))
-                End Sub)
+        EnterSelling()
+        Sellable(934008)
+        Dim ord = LiveOrder("Moor Homes", "Kitchen 12", "Awaiting Delivery", more:={"HINGE1", "6"})
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiOldPOColl.PerformClick())
+        Dim f = Session.Find(Of frmPOCollation)(menu.xtcPurchasing.SelectedTabPage)
+        Dim n = s.Boxes.Said.Count
+        f.dtpTo.Value = SharedRoute()
+        f.dtpFrom.Value = SharedRoute()
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        Dim item = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO" & ord)
+        item.Selected = True
+        ' (a left click on the order)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("Items for SO" & ord, f.tcFactOrders.SelectedTab.Text)
+        Assert.Equal({"1.KITCHEN 2.STANDARD 3.NORMAL 4.INVOICE 5.STANDARD 6.STANDARD 7.STANDARD", "Showroom"}, {f.txtOrderLevels.Text, f.lblOutlet.Text})
+        Assert.Equal({"1 WALL500", "2 BASE600", "6 HINGE1"}, f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(t) t))
     End Sub
 
-    ' Route Schedules: the route picked is scheduled weekly on a day for four weeks (confirmed); with
+    ' Route Schedules: the route picked (added in Manage Routes) is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>
     Public Sub RouteSchedulesSchedulesARouteWeekly()
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE, rADDBY, rADATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
+        KeyRoute("South")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
         s.Boxes.Run(Sub() f.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
@@ -916,7 +910,7 @@ Public Class FinanceJobs
         f.chkboxWed.Checked = True
         s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
         Assert.Equal({"You must tick at least one day to accompany the Route Schedule Choice.", "Save this Route Schedule?", "The Route Schedule has been Saved."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID WHERE i.sSCHEDID = ?", 938020)
+        Dim rs = Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID JOIN s3DISPROUTES r ON r.SYSID = i.sSCHEDID WHERE r.rROUTENAME = ?", "South")
         Assert.Equal("4", CStr(rs.Fields(0).Value))
     End Sub
 End Class
