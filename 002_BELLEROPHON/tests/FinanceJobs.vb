@@ -207,9 +207,10 @@ Public Class FinanceJobs
 
     ' What Purchasing needs of its user: purchasing power, given in System Options > Purchase
     ' Management (Purchasing opens only for a user who has it: the user found by name, Enter, picked
-    ' in the look-up; a credit limit of 5000 and an annual allowance of
-    ' 50000; Add as New Purchaser, Yes), an accounting period, a cost centre and an account code the
-    ' user may use; then a supplier who supplies a bought-in stock item, as their screens write them.
+    ' in the look-up; a credit limit of 5000 and an annual allowance of 50000; Add as New Purchaser,
+    ' Yes), an accounting period; then in Purchasing > Cost Centres an account code added, and it and
+    ' the shipped cost centre assigned to the user; then a supplier who supplies a bought-in stock
+    ' item, as their screens write them.
     Private Shared purchasing As Boolean
     Private Sub EnterPurchasing()
         EnterStock()
@@ -237,9 +238,20 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
         Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
         Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
-        Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 934004, 1, s.Main.UserId)
-        Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 934005, "4000", "Materials", "True", "False")
-        Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 934006, 934005, s.Main.UserId)
+        Dim pm = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() pm.bbiCostCentres.PerformClick())
+        Dim cc = Session.Find(Of frmPOCostCentres)(pm.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() cc.gvStaff.FocusedRowHandle = Enumerable.Range(0, cc.gvStaff.RowCount).Single(Function(i) CStr(cc.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+        cc.txtAccCode.Text = "4000"
+        cc.txtAccDesc.Text = "Materials"
+        s.Boxes.Run(Sub() cc.btnAddNewAcc.PerformClick())
+        For Each g In {cc.gvCCodes, cc.gvACodes}
+            g.ClearSelection()
+            g.SelectRow(Enumerable.Range(0, g.RowCount).Single(Function(i) CStr(g.GetRowCellValue(i, "Code")) = If(g Is cc.gvCCodes, "GEN", "4000")))
+        Next
+        s.Boxes.Run(Sub() cc.btnAssignCostCode.PerformClick())
+        s.Boxes.Run(Sub() cc.btnAssignAccCode.PerformClick())
+        Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
         ' (the supplier screen saves each of its text boxes, blank ones as '')
         Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sPOSTCODE", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5",
                     "sACCOUNTNUMBER", "sPHONE", "sCOUNTRY", "sFAX", "sMOBILE", "sEMAIL", "sWEBSITE", "sCONTACTTITLE", "sCONTACTJOB", "sCONTACT2TITLE",
