@@ -209,9 +209,11 @@ Public Class FinanceJobs
     ' Management (Purchasing opens only for a user who has it: the user found by name, Enter, picked
     ' in the look-up; a credit limit of 5000 and an annual allowance of 50000; Add as New Purchaser,
     ' Yes), an accounting period; then in Purchasing > Cost Centres an account code added, and it and
-    ' the shipped cost centre assigned to the user; then a supplier who supplies a bought-in stock
-    ' item, as their screens write them.
+    ' the shipped cost centre assigned to the user; a supplier added in Purchasing > Suppliers (New,
+    ' code, name, contact, address and post code; Add New, Yes; its tab closed by a double-click);
+    ' then the bought-in stock item the supplier supplies, as Stock Records writes it.
     Private Shared purchasing As Boolean
+    Private Shared supplier As String
     Private Sub EnterPurchasing()
         EnterStock()
         If purchasing Then Return
@@ -236,7 +238,6 @@ Public Class FinanceJobs
         p.txtCreditLimit.Text = "5000"
         p.txtAnnualAllow.Text = "50000"
         s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
-        Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
         Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
         Dim pm = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         s.Boxes.Run(Sub() pm.bbiCostCentres.PerformClick())
@@ -252,16 +253,19 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() cc.btnAssignCostCode.PerformClick())
         s.Boxes.Run(Sub() cc.btnAssignAccCode.PerformClick())
         Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
-        ' (the supplier screen saves each of its text boxes, blank ones as '')
-        Dim cols = {"sCODE", "sCOMPANYNAME", "sCONTACTFORENAME", "sCONTACTSURNAME", "sADDRESS1", "sPOSTCODE", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5",
-                    "sACCOUNTNUMBER", "sPHONE", "sCOUNTRY", "sFAX", "sMOBILE", "sEMAIL", "sWEBSITE", "sCONTACTTITLE", "sCONTACTJOB", "sCONTACT2TITLE",
-                    "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2JOB", "sCREDITLIMIT", "sMINORDVALUE"}
-        Sql("INSERT INTO s3SUPPLIERS (SYSID, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, " & String.Join(", ", cols) & ") VALUES (?, ?, ?, ?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(934007), s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"), "TIMB", "Timber Co", "Tom", "Hall", "2 Yard Rd", "CD3 4EF"}.Concat(cols.Skip(6).Select(Function(c) CObj(""))).ToArray())
+        s.Boxes.Run(Sub() pm.bbiSupps.PerformClick())
+        Dim su = Session.Find(Of frmSupps)(pm.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() su.btnReset.PerformClick())
+        su.txtSuppCode.Text = "TIMB" : su.txtSuppName.Text = "Timber Co" : su.txtContact1F.Text = "Tom" : su.txtContact1S.Text = "Hall"
+        su.txtAdd1.Text = "2 Yard Rd" : su.txtPostCode.Text = "CD3 4EF"
+        s.Boxes.Run(Sub() su.btnAddNew.PerformClick())
+        Assert.Equal({"Are you sure you want to Add these New Details?", "Save the New Supplier Details?"}, s.Boxes.Said.Skip(n))
+        supplier = CStr(Sql("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", "TIMB").Fields(0).Value)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pm.xtcPurchasing, {EventArgs.Empty})   ' (its tab closed)
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            934010, 934007, 934009, "TC-H1", "Hinge soft close", 2.5, 2, 1)
+            934010, supplier, 934009, "TC-H1", "Hinge soft close", 2.5, 2, 1)
     End Sub
 
     ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
@@ -409,7 +413,7 @@ Public Class FinanceJobs
         Assert.Equal({"Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
         Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Dale Builders").Fields(0).Value)
-        Assert.Equal({"934007", cust, "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({supplier, cust, "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
     ' Assign Orders to Routes > Not Assigned lists the order keyed and put on hold through the order
     ' status "..." (Live and On Hold orders of no route are listed), and the route of the session
@@ -590,13 +594,11 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939624, 939621, 939622, 4)
         Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939625, 939622, 930004, 3, 2)
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            939626, 934007, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
-        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, 934007, 930004, 939622, "True")
+            939626, supplier, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
+        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, supplier, 930004, 939622, "True")
         EnterSelling()
         Sellable(939620, 300)
         Dim ord = LiveOrder("Elm Homes", "Kitchen 11", more:={"BASE900", "1"})
-        ' (the supplier's minimum order value, as its screen saves a filled-in box)
-        Sql("UPDATE s3SUPPLIERS SET sMINORDVALUE = ? WHERE SYSID = ?", "0", 934007)
         Dim po As String = ""
         Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
@@ -614,7 +616,7 @@ Public Class FinanceJobs
         Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
         po = said.Last().Split(" "c).Last()
         Dim rs = Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY, s3POMAIN.pSUPPNAME, s3POMAIN.pSTATUS FROM s3POMAIN JOIN s3POLINE ON s3POLINE.pPONO = s3POMAIN.pPONO WHERE s3POMAIN.pPONO = ?", po)
-        Assert.Equal({"TC-L1", "4", "934007", "REQ"}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({"TC-L1", "4", supplier, "REQ"}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("True", CStr(Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
     End Sub
 
