@@ -622,13 +622,26 @@ Public Class FinanceJobs
 
     ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
     ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
-    ' New, Yes.
+    ' New, Yes. (Its credit code and manager code lists are kept in System Options > Lookup
+    ' Maintenance: a credit code and a manager code are added there first, once.)
+    Private Shared lookups As Boolean
     Private Function NewCustomer(ByVal name As String, Optional ByVal postCode As String = "AB1 2CD") As frmCusts
         EnterStock()
-        If CInt(Sql("SELECT COUNT(*) FROM s3CUSTOMERCREDIT").Fields(0).Value) = 0 Then
-            ' (as the credit code and manager code look-ups save them)
-            Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 939003, "30D", "30 days")
-            Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 939004, "AB")
+        If Not lookups Then
+            lookups = True
+            s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+            Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+            s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
+            Dim lu = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
+            Dim click = Sub(b As Control) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+            For Each t In {({"Credit Codes", "cCODE", "30D", "cTERMS", "30 days"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+                s.Boxes.Run(Sub() lu.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lu.GridViewTables.RowCount).Single(Function(i) CStr(lu.GridViewTables.GetRowCellValue(i, "Table")) = t(0)))
+                s.Boxes.Run(Sub() click(lu.btnAddNew))
+                For i = 1 To t.Length - 1 Step 2
+                    lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, t(i), t(i + 1))
+                Next
+                Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() click(lu.btnSaveNew)))
+            Next
         End If
         Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
         s.Boxes.Run(Sub() f.btnNew.PerformClick())
