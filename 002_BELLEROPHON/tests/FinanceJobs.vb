@@ -76,10 +76,47 @@ Public Class FinanceJobs
         Return routeDay
     End Function
 
-    ' A report the user loaded into the report store (any file: the viewer shows what it asks for).
-    Private Sub EnterReport(ByVal id As Integer, ByVal name As String)
-        Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rREPORT) VALUES (?, ?, decode('00', 'hex'))", id, name)
-    End Sub
+    ' A report the user imports in System Options > Report Store (Import New Report, the file picked
+    ' in its dialog; any file: the viewer shows what it asks for). Gives its id.
+    Private Function EnterReport(ByVal name As String) As Integer
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FinanceJobs " & Guid.NewGuid().ToString("N"))
+        Dim file = IO.Path.Combine(folder, name & ".rpt")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(file, name)
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
+        Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = "Please Select a New Report to Import").ToList()
+                                   Dim box = Inner(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim open = Inner(Of Button)(d).First(Function(x) x.Text.Replace("&", "") = "Open")
+                                   box.Text = folder   ' (into the file's folder first, whichever folder the dialog opened in)
+                                   open.PerformClick()
+                                   box.Text = file
+                                   open.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Assert.Empty(s.Saying(Sub() store.btnImportNewRep.PerformClick()))
+        Finally
+            t.Stop()
+            IO.Directory.Delete(folder, True)
+        End Try
+        Return CInt(store.gvReports.GetRowCellValue(Enumerable.Range(0, store.gvReports.RowCount).Single(Function(i) CStr(store.gvReports.GetRowCellValue(i, "Report Name")) = name), "ID"))
+    End Function
+
+    ' The controls of type T inside a control, at any depth.
+    Private Shared Function Inner(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(Inner(Of T)(c))
+        Next
+        Return found
+    End Function
 
     ' Invoices lists the despatched order (keyed, made live and despatched through the order
     ' screen) for its delivery date; Show Invoice gives the order's invoice; Set as Invoiced on the
@@ -87,7 +124,7 @@ Public Class FinanceJobs
     <Fact>
     Public Sub InvoicesShowsAndSetsAnOrderInvoiced()
         Dim ord = LiveOrder("Acme Kitchens", "Kitchen 3", "Despatched")
-        EnterReport(931020, "INVOICE")
+        EnterReport("INVOICE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
         f.dtpTo.Value = SharedRoute()
@@ -488,14 +525,14 @@ Public Class FinanceJobs
     <Fact>
     Public Sub CollectionNotesPrintsTheNoteOfAnOrderCollectedToday()
         Dim ord = LiveOrder("Lark Homes", "Kitchen 7 return", "Awaiting Delivery", LiveOrder("Lark Homes", "Kitchen 7"))
-        EnterReport(941020, "COLNOTE")
+        Dim rep = EnterReport("COLNOTE")
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
         Dim tv = RouteDayTree(f, SharedRoute().AddDays(28))
         Dim order = tv.Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "[Collections]").Nodes.Cast(Of TreeNode)().Single(Function(t) t.Text = "SO" & ord)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
         order.Checked = True
-        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT941020.pdf")
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT" & rep & ".pdf")
         IO.File.Delete(pdf)
         s.Boxes.Run(Sub() f.btnPrintColNotes.PerformClick())
         Dim ask = "Print Collection Notes for the Ticked Orders to Default Printer?"
@@ -509,7 +546,7 @@ Public Class FinanceJobs
     <Fact>
     Public Sub DeliveryNotesPrintsTheNoteOfAnOrderOnItsRoute()
         Dim ord = LiveOrder("Fern Lofts", "Kitchen 8", "Awaiting Delivery")
-        EnterReport(936025, "PRE-DELNOTE")
+        Dim rep = EnterReport("PRE-DELNOTE")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
         Dim tv = RouteDayTree(f, SharedRoute())
@@ -517,7 +554,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
         Assert.Equal("There are no Orders Ticked.", s.Boxes.Said.Last())
         order.Checked = True
-        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT936025.pdf")
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT" & rep & ".pdf")
         IO.File.Delete(pdf)
         s.Boxes.Run(Sub() f.btnPrintPreDelNotes.PerformClick())
         Assert.Equal({"Print Delivery Notes for the Ticked Orders to Default Printer?", "There are no Orders Ticked.",
