@@ -19,8 +19,9 @@ Public Class FinanceJobs
     End Function
 
     ' The look-ups a user keeps before selling: a stock type, two stock items, a range, a colour, a
-    ' handing, a sales outlet; then a customer with an invoice address, as their screens write them.
+    ' handing, as their screens write them; a customer type and a sales outlet, through theirs.
     Private Shared seeded As Boolean
+    Private Shared outlet, trade As String
     Private Sub EnterStock()
         If seeded Then Return
         seeded = True
@@ -30,15 +31,23 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
         Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
-        ' (as Sales Outlets saves an outlet: its figures and each text box, blank ones as '')
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO, CREDITLIMIT, STATUS, TYPE, DISCOUNT, DISPDISC, MARKUP) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            930007, "Showroom", "SHOW1", 930007, 0, 1, 930010, 0, 0, 0)
-        Dim cols = {"ADDRESS1", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "POSTCODE", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE", "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
-        Sql("INSERT INTO s3SALESOUTLETSADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(930011), 930007}.Concat(cols.Select(Function(c) CObj(""))).ToArray())
-        ' (as Divisions/Customer Types saves a type: its discount, division, options and colours)
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONID, bSOAUTOCALC, bUSEOUTLETDISC, bUSECREDCHECK, bLIMITDELDATES, bOVERIDEDISC, bACKCHECK, iFCOL, iBCOL, sTEXT) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            930010, "TRADE", "Trade", 0, 0, "False", "False", "False", "False", "False", "False", -16777216, -1, "")
+        ' (the customer type Trade, of the System division, in Divisions/Customer Types, and the sales
+        ' outlet Showroom, of that type, in Sales Outlets, as System Options opens them)
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        Dim click = Sub(b As Control) GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+        s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
+        Dim ct = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
+        ct.txtCustName.Text = "Trade" : ct.txtCustCode.Text = "TRADE" : ct.cboxCustDivision.SelectedItem = "System"
+        Assert.Empty(s.Saying(Sub() click(ct.btnAddNewCust)))
+        s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+        Dim so = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+        so.txtOutletNo.Text = "9" : so.txtAccNo.Text = "SHOW1" : so.txtOutletName.Text = "Showroom" : so.txtCredLimit.Text = "0"
+        so.cboxStatus.Text = "OK" : so.cboxType.Text = "Trade" : so.cboxDivision.Text = "System"
+        so.txtAdd1.Text = "1 Show Lane" : so.txtTelNo.Text = "0123"
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Saying(Sub() click(so.btnAddNew)))
+        outlet = CStr(Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", "Showroom").Fields(0).Value)
+        trade = CStr(Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
         ' the standard and zero rates in Currency/VAT Maint.)
         Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
@@ -707,7 +716,7 @@ Public Class FinanceJobs
         Assert.Equal("New Customer Details Saved.", s.Boxes.Said.Last())
         Dim rs = Sql("SELECT SYSID, CUSTOMERNO, STATUS, TYPE FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd")
         Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
-        Assert.Equal({"1", "930010"}, {CStr(rs.Fields("STATUS").Value), CStr(rs.Fields("TYPE").Value)})
+        Assert.Equal({"1", trade}, {CStr(rs.Fields("STATUS").Value), CStr(rs.Fields("TYPE").Value)})
         Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
     End Sub
 
@@ -885,7 +894,7 @@ Public Class FinanceJobs
                       "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
         Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
         Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
-        Assert.Equal({cust, cust, "930007", "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({cust, cust, outlet, "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
         rs = Sql("SELECT sITEM, sQTY, sRANGE, sCARCASS, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sITEM", ord)
         Assert.Equal({"930002", "2", "930004", "930005", "100"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
         rs.MoveNext()
