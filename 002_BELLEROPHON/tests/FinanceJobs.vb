@@ -19,7 +19,8 @@ Public Class FinanceJobs
     End Function
 
     ' The look-ups a user keeps before selling: a stock type, two stock items, a range, a colour, a
-    ' handing, as their screens write them; a customer type and a sales outlet, through theirs.
+    ' handing, as their screens write them; a customer type, a sales outlet and two VAT rates, through
+    ' theirs.
     Private Shared seeded As Boolean
     Private Shared outlet, trade As String
     Private Sub EnterStock()
@@ -48,10 +49,14 @@ Public Class FinanceJobs
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Saying(Sub() click(so.btnAddNew)))
         outlet = CStr(Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", "Showroom").Fields(0).Value)
         trade = CStr(Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
-        ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate joined
-        ' the standard and zero rates in Currency/VAT Maint.)
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930008, "R", 5, "Reduced Rate", 3, "False")
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 930009, "E", 0, "Exempt", 4, "False")
+        ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate join
+        ' the standard and zero rates in Currency Maint.)
+        s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
+        Dim vat = Session.Find(Of frmCurrency)(m.xtcSystem.SelectedTabPage)
+        For Each r In {({"R", "5", "Reduced Rate"}), ({"E", "0", "Exempt"})}
+            vat.txtVATCode.Text = r(0) : vat.txtVATValue.Text = r(1) : vat.txtVATDesc.Text = r(2)
+            Assert.Empty(s.Saying(Sub() click(vat.btnAddNewVAT)))
+        Next
     End Sub
 
     ' An order keyed for a customer added in Customers (NewCustomer, KeyOrder) and taken Live
