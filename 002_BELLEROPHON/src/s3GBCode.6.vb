@@ -438,6 +438,8 @@ Partial Module s3GBCode
                 rs.Open(mySql)
                 While rs.EOF = False
                     Dim myQty As Integer = rs.Fields("bQTY").Value
+                    ' The unit's own row (bCHILD = STOCKID, which Stock Records writes for every code) is no part of it.
+                    If rs.Fields("bCHILD").Value = STOCKID Then myQty = 0
                     For i = 1 To myQty
                         Dim mySecondCall As ListBox = GetMyParts(rs.Fields("bCHILD").Value, myMain)
                         myListBoxItems.Items.AddRange(mySecondCall.Items)
