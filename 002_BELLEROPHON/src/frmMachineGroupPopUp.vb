@@ -53,11 +53,12 @@ Public Class frmMachineGroupPopUp
                 Dim MyRecordset As New ADODB.Recordset
                 Dim mySysID As Long = GetNewSeed(mydad)
 
-                SQLString = "INSERT INTO agMACHINEGROUPS ( sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE )"
+                SQLString = "INSERT INTO agMACHINEGROUPS ( sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sDISPTYPE )"
                 SQLString = SQLString & "   VALUES ('" & (GetNewSeed(mydad)).ToString
                 SQLString = SQLString & "', ?"
                 SQLString = SQLString & ", '" & "False"
                 SQLString = SQLString & "','" & "Fewest jobs"
+                SQLString = SQLString & "','" & "Colour"
                 SQLString = SQLString & "')"
                 myadoCommand = New Data.OleDb.OleDbCommand()
                 myadoCommand.CommandText = SQLString
