@@ -1,7 +1,8 @@
 Partial Public Class frmManuCutSched
     Inherits System.Windows.Forms.Form
 
-    Private Sub tbThu1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbThu1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+            Handles tbThu1Perc.TextChanged, tbThu2Perc.TextChanged, tbThu3Perc.TextChanged, tbThu4Perc.TextChanged, tbThu5Perc.TextChanged, tbThu6Perc.TextChanged
         Try
 
             Dim thiscode As Long
@@ -63,7 +64,8 @@ Partial Public Class frmManuCutSched
         End Try
     End Sub
 
-    Private Sub tbFri1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbFri1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+            Handles tbFri1Perc.TextChanged, tbFri2Perc.TextChanged, tbFri3Perc.TextChanged, tbFri4Perc.TextChanged, tbFri5Perc.TextChanged, tbFri6Perc.TextChanged
         Try
 
             Dim thiscode As Long

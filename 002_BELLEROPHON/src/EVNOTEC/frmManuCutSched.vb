@@ -10,7 +10,8 @@ Partial Public Class frmManuCutSched
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub tbMon1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbMon1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+            Handles tbMon1Perc.TextChanged, tbMon2Perc.TextChanged, tbMon3Perc.TextChanged, tbMon4Perc.TextChanged, tbMon5Perc.TextChanged, tbMon6Perc.TextChanged
         Try
             ' An empty box becomes 0 so the CInt sum below can run. SelectAll makes the next digit
             ' typed replace that 0 instead of being appended to it.
@@ -68,7 +69,8 @@ Partial Public Class frmManuCutSched
 
         End Try
     End Sub
-    Private Sub tbTue1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbTue1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+            Handles tbTue1Perc.TextChanged, tbTue2Perc.TextChanged, tbTue3Perc.TextChanged, tbTue4Perc.TextChanged, tbTue5Perc.TextChanged, tbTue6Perc.TextChanged
         Try
             If sender.text = "" Then
                 sender.text = 0
@@ -117,7 +119,8 @@ Partial Public Class frmManuCutSched
         End Try
 
     End Sub
-    Private Sub tbWed1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbWed1Perc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+            Handles tbWed1Perc.TextChanged, tbWed2Perc.TextChanged, tbWed3Perc.TextChanged, tbWed4Perc.TextChanged, tbWed5Perc.TextChanged, tbWed6Perc.TextChanged
         Try
             If sender.text = "" Then
                 sender.text = 0
