@@ -226,6 +226,18 @@ Namespace DevExpress.XtraGrid
             If View IsNot Nothing Then View.DirtyChanged()
         End Sub
 
+        ' Mono's tick box cell takes a click or the space bar into its edited value and tells the
+        ' table nothing (it never turns dirty): the tick is passed on here.
+        Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
+            MyBase.OnCellContentClick(e)
+            If View IsNot Nothing Then View.Ticked()
+        End Sub
+
+        Protected Overrides Sub OnKeyUp(e As KeyEventArgs)
+            MyBase.OnKeyUp(e)
+            If View IsNot Nothing AndAlso e.KeyCode = Keys.Space Then View.Ticked()
+        End Sub
+
         Protected Overrides Sub OnEditingControlShowing(e As DataGridViewEditingControlShowingEventArgs)
             MyBase.OnEditingControlShowing(e)
             If View IsNot Nothing Then View.EditorShown(e)

@@ -671,6 +671,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             s.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
+        ' A tick the table took in but did not report (see GridSurface): changes the value as above.
+        Friend Sub Ticked()
+            Dim s = Surface
+            If s Is Nothing OrElse Not s.IsCurrentCellInEditMode OrElse Not TypeOf s.CurrentCell Is DataGridViewCheckBoxCell Then Return
+            If Equals(s.CurrentCell.EditedFormattedValue, s.CurrentCell.FormattedValue) Then Return
+            RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(s.CurrentCell.RowIndex, ColumnAt(s.CurrentCell.ColumnIndex), s.CurrentCell.EditedFormattedValue))
+            s.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
+
         Friend Sub CellChanged(e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim c = ColumnAt(e.ColumnIndex)
