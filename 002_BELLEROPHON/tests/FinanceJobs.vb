@@ -56,7 +56,7 @@ Public Class FinanceJobs
     End Sub
 
     ' A live sales order of two lines, as the order screens leave it once despatched: its header,
-    ' its information row and its lines (qty, item, range, colour, handing, net price).
+    ' its information row and its lines (qty, item, range, colour, handing, list price).
     Private Function EnterOrder(ByVal id As Integer, ByVal cust As Integer, ByVal progress As Integer, Optional ByVal collection As Boolean = False) As Integer
         EnterStock()
         Dim today = Now.ToString("MM/dd/yyyy")
@@ -64,10 +64,10 @@ Public Class FinanceJobs
             id, cust, s.Main.UserId, today, s3GBCode.cnstLIVEORDER, progress, 930007, "False", today, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sACTDATE, sCUSTREF, sCOLLECTION, sDEFRANGE, sDEFCARC, sUSERADD, sUSERDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             id, id, today, "Kitchen " & id, If(collection, "True", "False"), 930004, 930005, s.Main.UserId, today)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 1, id, 930002, 2, 930004, 930005, 930006, 150, 120)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id + 2, id, 930003, 1, 930004, 930005, 930006, 90, 80)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 1, id, 930002, 2, 930004, 930005, 930006, 150)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            id + 2, id, 930003, 1, 930004, 930005, 930006, 90)
         Return id
     End Function
 
@@ -104,14 +104,16 @@ Public Class FinanceJobs
         Assert.Contains("Invoiced)", f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString()).Text)
     End Sub
 
-    ' Credit Notes lists the collected order; Adjustments shows its two lines; a credit on one line
-    ' is saved and listed; a second on the same line, and one of no value, are refused.
+    ' Credit Notes lists the order for collection keyed today (by order date); Adjustments shows its
+    ' two lines at their net value (2 and 1 at the list price of 100, no discount); a credit on one
+    ' line is saved and listed; a second on the same line, and one of no value, are refused.
     <Fact>
     Public Sub CreditNotesCreditsALine()
-        EnterCustomer(932000, "Bell Interiors")
-        Dim ord = EnterOrder(932010, 932000, CInt(s3GBCode.cnstDESPATCHED), collection:=True)
+        NewCustomer("Bell Interiors")
+        Dim ord = CInt(KeyOrder("Bell Interiors", "Kitchen 2", collection:=True).lblORDERNO.Text.Substring(2))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCredit)(s.OpenBehindGate("Finance", "Credit Notes"))
+        f.rbOrdDate.Checked = True
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim item = f.lvOrders.Items.Cast(Of ListViewItem)().Single(Function(i) CStr(i.Tag) = ord.ToString())
@@ -119,9 +121,9 @@ Public Class FinanceJobs
         item.Selected = True
         s.Boxes.Run(Sub() f.btnAdjustments.PerformClick())
         Assert.Equal("Bell Interiors", f.txtCustName.Text)
-        Assert.Equal({"BASE600", "WALL500"}, f.lvItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Assert.Equal("240", f.lvItems.Items(0).SubItems(6).Text)
-        f.lvItems.Items(1).Selected = True
+        Assert.Equal({"BASE600 200", "WALL500 100"}, f.lvItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.SubItems(6).Text).OrderBy(Function(t) t))
+        Dim wall = f.lvItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "WALL500")
+        wall.Selected = True
         f.txtAdjustment.Text = ""
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("You must enter a New Credit Value before Adding.", s.Boxes.Said.Last())
@@ -130,8 +132,9 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Adjustments (1)", f.lblCreditHead.Text)
         Assert.Equal({"30", "Door scratched"}, {f.lvAdjustments.Items(0).Text, f.lvAdjustments.Items(0).SubItems(1).Text})
+        Dim line = CStr(Sql("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930003).Fields(0).Value)
         Dim rs = Sql("SELECT cCREDIT, cITEMID, cUSERID FROM s3CREDITADJUSTMENTS WHERE cORDERNO = ?", ord)
-        Assert.Equal({"30", (ord + 2).ToString(), s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({"30", line, s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Cannot Add the New Credit Adjustment value as there is already one Assigned to this item.", s.Boxes.Said.Last())
     End Sub
@@ -175,7 +178,8 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Assert.Equal("New/Amend Sales Orders", m.xtcSalesOrders.SelectedTabPage.Text)
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Cole Homes"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value)})
@@ -218,15 +222,15 @@ Public Class FinanceJobs
 
     ' Purchasing > New/Amend PO's: a purchase order to the supplier for the customer, of one line
     ' (the supplier's code found from ours), is saved awaiting authorisation; a line of no quantity is
-    ' refused. It is then authorised, offered for ordering in My PO's, invoiced and un-ordered in
-    ' All PO's (the steps below).
+    ' refused. The buyer is made an authoriser in Purchase Management; the order is then authorised,
+    ' offered for ordering in My PO's, invoiced and un-ordered in All PO's (the steps below).
     <Fact>
     Public Sub PurchasingSavesAuthorisesAndInvoicesAPurchaseOrder()
         EnterPurchasing()
         EnterCustomer(934100, "Dale Builders")
-        Sql("INSERT INTO s3PURCHASINGAUTH (SYSID, pPOWERID, pUSERID) VALUES (?, ?, ?)", 934011, 934002, s.Main.UserId)
         AsBuyer(Sub()
                     NewPurchaseOrder()
+                    AddAuthoriser()
                     AuthorisePurchaseOrder()
                     OrderPurchaseOrder()
                     InvoicePurchaseOrder()
@@ -269,6 +273,25 @@ Public Class FinanceJobs
         Assert.Equal({"Are you sure you want to set all items as invoiced?"}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
         Assert.Equal({"10", "1"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' Purchase Management (as System Options also opens it): the buyer's purchasing power, picked in
+    ' the staff list, is added as an authorisation user (confirmed); picked in that list, the buyer
+    ' is listed among those it can authorise.
+    Private Sub AddAuthoriser()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
+        Dim f = Session.Find(Of frmPOManage)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        Dim n = s.Boxes.Said.Count
+        Dim user = s.Main.UserId.ToString()
+        s.Boxes.Run(Sub() f.gvStaff.FocusedRowHandle = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "USERID")) = user))
+        s.Boxes.Run(Sub() f.btnAddAuth.PerformClick())
+        Assert.Equal({"Add this staff member as an authorisation user?"}, s.Boxes.Said.Skip(n))
+        s.Boxes.Run(Sub() f.gvAuthUsers.FocusedRowHandle = Enumerable.Range(0, f.gvAuthUsers.RowCount).Single(Function(i) CStr(f.gvAuthUsers.GetRowCellValue(i, "USERID")) = user))
+        Dim name = CStr(f.gvAuthUsers.GetRowCellValue(f.gvAuthUsers.FocusedRowHandle, "Name"))
+        Assert.Equal(name & " can authorise", f.GroupControl4.Text)
+        Assert.Equal({name}, Enumerable.Range(0, f.gvCanAuth.RowCount).Select(Function(i) CStr(f.gvCanAuth.GetRowCellValue(i, "Name"))))
     End Sub
 
     ' Authorise PO's lists the user's purchase order; edit mode asks for two letters of the user's
@@ -352,9 +375,7 @@ Public Class FinanceJobs
         f.chkReqDelDate.Checked = True
         f.dtpReqDelDate.Value = Today.AddDays(7)
         s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
-        ' (Mono enters the form's first box, the supplier's, when the form is made visible before it
-        ' has its main window: that box's Enter then finds no connection and says so, once.)
-        Assert.Equal({"Error Populating Supplier Names.", "Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
         Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
         Assert.Equal({"934007", "934100", "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
@@ -563,8 +584,8 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             939626, 934007, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
         Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, 934007, 930004, 939622, "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            939613, ord, 939620, 1, 930004, 930005, 930006, 300, 250)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            939613, ord, 939620, 1, 930004, 930005, 930006, 300)
         ' (the supplier's minimum order value, as its screen saves a filled-in box)
         Sql("UPDATE s3SUPPLIERS SET sMINORDVALUE = ? WHERE SYSID = ?", "0", 934007)
         Dim po As String = ""
@@ -630,16 +651,15 @@ Public Class FinanceJobs
         Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
     End Sub
 
-    ' Sales Orders > New Order > Start New: the customer added in Customers is found and used for
-    ' the invoice and the delivery; the order information is picked (a save without the customer's
-    ' reference is refused), then two stock items are added. The order is listed, and once live and
-    ' despatched Invoices lists it and shows its invoice.
-    <Fact>
-    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
-        NewCustomer("Hart Homes")
-        ' (as Ranges, Colours, Stock Records and Sales Order Maint. save them: the range available, in a
-        ' catalogue, with its default colour; a handing for undrilled items; each item published for
-        ' kitchens, in the colour, priced in the range; the order levels 2 and 4 to 7; the user sells)
+    ' What selling needs besides the customer, as Ranges, Colours, Stock Records and Sales Order
+    ' Maint. save it: the range available, in a catalogue, with its default colour; a handing for
+    ' undrilled items; each item published for kitchens, in the colour, priced 100 in the range; the
+    ' order levels 2 and 4 to 7 (the charge type an invoiced one); the user sells.
+    Private Shared selling As Boolean
+    Private Sub EnterSelling()
+        EnterStock()
+        If selling Then Return
+        selling = True
         Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
         Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
         Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
@@ -652,21 +672,28 @@ Public Class FinanceJobs
             Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, 100, 50)
         Next
         For Each level In {"2", "4", "5", "6", "7"}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, "STANDARD")
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
         Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+    End Sub
+
+    ' Sales Orders > New Order > Start New: the customer (added in Customers) found and used for the
+    ' invoice and the delivery; the order information picked and saved with the customer's reference
+    ' (for collection when asked); then two stock items added, 2 BASE600 and 1 WALL500, each typed
+    ' and the box left, undrilled. Gives the order screen.
+    Private Function KeyOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal collection As Boolean = False) As frmSalesNew
+        EnterSelling()
         Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
         s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
         Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
         s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
-        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
-        f.txtCustRefNo.Text = "Hart"
+        f.txtCustRefNo.Text = customer
         s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
         f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
         s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
-        f.txtCustRefDel.Text = "Hart"
+        f.txtCustRefDel.Text = customer
         s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
         f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
@@ -674,9 +701,8 @@ Public Class FinanceJobs
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
             s.Picking(Sub() b.PerformClick())
         Next
-        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
-        Assert.Equal("You must Enter a Customer Ref before you can Save the Order.", s.Boxes.Said.Last())
-        f.txtCustRef.Text = "Kitchen 1"
+        f.txtCustRef.Text = custRef
+        f.chkCollection.Checked = collection
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
         For Each code In {"BASE600", "WALL500"}
@@ -687,8 +713,101 @@ Public Class FinanceJobs
             f.cboxItemHanding.SelectedItem = "U"
             s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
         Next
+        Return f
+    End Function
+
+    ' Runs a step that opens the program's list pickers one after another, and in each takes the
+    ' row of the next text given (OK); gives what the boxes said meanwhile.
+    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
+        Dim picked As New List(Of frmPicker)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
+                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   picked.Add(d)
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
+    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF (a new route is for every
+    ' order type); Route Schedules schedules it weekly on that day's weekday for that one week; Add
+    ' Van adds a van of 20 units; Assign Vans puts the van on the scheduled route. The post codes'
+    ' grid references come with the post code list, and the van size with the van sizes kept: no
+    ' screen enters them.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        If CInt(Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
+            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+            Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 939040, "7.5 tonne")
+        End If
+        Dim n = s.Boxes.Said.Count
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        r.txtRouteName.Text = name
+        r.txtRouteDesc.Text = "Aberdeen"
+        r.cbEnabled.Checked = True
+        For Each p In {"AB1 2CD", "AB2 3EF"}
+            r.txtWayCode.Text = p
+            r.txtWayPointDist.Text = "10"
+            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
+        Next
+        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
+        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
+        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
+        sched.rbWeekly.Checked = True
+        sched.dtpStartDate.Value = day
+        sched.dtpEndDate.Value = day.AddDays(6)
+        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
+        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
+        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        v.txtVanName.Text = name & " van"
+        v.cboxVanSize.SelectedIndex = 0
+        v.txtVanDistance.Text = "100"
+        v.txtVanCapacity.Text = "20"
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
+        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
+        a.dtpTo.Value = day
+        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
+        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
+        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
+        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
+        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
+        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
+                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
+                     s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Sales Orders > New Order keys an order for the customer added in Customers (as above); it is
+    ' listed as an enquiry. With a route keyed for its post code four weeks ahead, the order status
+    ' "..." (Live Order) makes it live on the delivery date picked from that route's, the order
+    ' progress "..." (Despatched) marks it despatched, and Invoices lists it for that delivery date
+    ' and shows its invoice.
+    <Fact>
+    Public Sub SalesOrdersKeysANewOrderThatIsInvoiced()
+        NewCustomer("Hart Homes")
+        Dim day = Today.AddDays(28)
+        EnterRoute("Granite", day)
+        Dim n = s.Boxes.Said.Count
+        Dim f = KeyOrder("Hart Homes", "Kitchen 1")
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and Start a New Order?",
-                      "You must Enter a Customer Ref before you can Save the Order.", "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+                      "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
         Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
         Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
         Assert.Equal({cust, cust, "930007", "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -700,12 +819,19 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnRefreshSOrds.PerformClick())
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Hart Homes", "Enquiry", "Enquiry", "3"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value), CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
-        ' (the order goes live, is delivered today and despatched; the status look-up of the order
-        ' screen is joined to no click in this program, see the report)
-        Sql("UPDATE s3ORDERS SET ORDSTATUS = ?, ORDPROGRESS = ? WHERE SYSID = ?", s3GBCode.cnstLIVEORDER, s3GBCode.cnstDESPATCHED, ord)
-        Sql("UPDATE s3ORDERINFO SET sACTDATE = ? WHERE sORDERID = ?", Today.ToString("MM/dd/yyyy"), ord)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        Assert.Equal({"Live Order", "Amend Over"}, {f.txtOrdStatus.Text, f.txtOrdProgress.Text})
+        rs = Sql("SELECT o.ORDSTATUS, t.rROUTENAME, i.sACTDATE, d.dDATE FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERSCHEDROUTES r ON r.oORDERID = o.SYSID " &
+                 "JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE o.SYSID = ?", ord)
+        Assert.Equal({s3GBCode.cnstLIVEORDER, "Granite"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+        Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
+        Assert.Empty(Picking(Sub() f.btnLUOrderProgress.PerformClick(), "Despatched"))
+        Assert.Equal(s3GBCode.cnstDESPATCHED, CStr(Sql("SELECT ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord).Fields(0).Value))
         EnterReport(939020, "INVOICE")
         Dim inv = Session.Find(Of frmInvoices)(s.OpenBehindGate("Finance", "Invoices"))
+        inv.dtpTo.Value = day
+        inv.dtpFrom.Value = day
         s.Boxes.Run(Sub() inv.btnRefresh.PerformClick())
         Dim node = inv.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString())
         Assert.Equal("SO" & ord & " | Hart Homes | Showroom (Live Order,Despatched)", node.Text)
@@ -749,7 +875,7 @@ Public Class FinanceJobs
         EnterPurchasing()
         EnterCustomer(942000, "Moor Homes")
         Dim ord = EnterOrder(942010, 942000, CInt(s3GBCode.cnstAWAITDEL))
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST, sTotalDisc) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4, 4)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sRANGE, sCARCASS, sHANDING, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", ord + 3, ord, 934008, 6, 930004, 930005, 930006, 4)
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", ord + 4, ord, 1, 1)
         AsBuyer(Sub()
                     Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
@@ -779,6 +905,7 @@ Public Class FinanceJobs
             938020, "South", "Exeter", "True", "False", "False", s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() f.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
         Assert.Empty(s.Boxes.Said.Skip(n))
         f.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "South").Selected = True
         f.rbWeekly.Checked = True

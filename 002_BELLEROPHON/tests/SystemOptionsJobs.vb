@@ -69,7 +69,8 @@ Public Class SystemOptionsJobs
     End Sub
 
     ' Staff/Users: a new staff member, then a user for them; the user can then switch in (Switch
-    ' User), is refused a screen their access level does not reach, and the administrator switches back.
+    ' User), is refused a screen their access level does not reach, and the administrator switches
+    ' back, to a main window that is enabled and can be closed.
     <Fact>
     Public Sub StaffAndUsersAddsAStaffMemberAndAUserWhoCanLogIn()
         Dim m = SysMenu()
@@ -114,6 +115,12 @@ Public Class SystemOptionsJobs
         Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "System Options")
         SwitchUser("ADMIN", "admin")
         Assert.Equal(admin, s.Main.UserId)
+        ' (the main window is enabled again after each switch, so Close asks to exit: No here)
+        Assert.True(s.Main.Enabled)
+        Dim no As New MessageBoxes(2)
+        no.Run(Sub() s.Main.Close())
+        Assert.Equal({"Are you sure you want to Exit the System? All Un-Saved work will be lost."}, no.Said)
+        Assert.False(s.Main.IsDisposed)
     End Sub
 
     ' Switch User refuses a wrong password and keeps the user who is logged in.
@@ -420,25 +427,121 @@ Public Class SystemOptionsJobs
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' My Shortcuts (the desktop menu's) lists the screens open in tabs for a new shortcut; the
-    ' icons to go with it came without their images, so none can be picked and the preview asks
-    ' for one.
-    <Fact>
-    Public Sub MyShortcutsListsTheOpenScreens()
+    ' My Shortcuts (the desktop menu's): New Shortcut offers the screens open in tabs and the icons,
+    ' Preview names the shortcut after the screen picked, Save keeps it for the user (once: later
+    ' calls find it).
+    Private Sub SaveShortcut()
+        If Count("SELECT COUNT(*) FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId) > 0 Then Return
         s.Open("User Options", "My Customisation")
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Shortcuts").ToList()
             p.Dispose()
         Next
         s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
-        Assert.Equal("My Shortcuts", s.Main.xtcMain.SelectedTabPage.Text)
         Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() Click(f.newShortcutBtn))
-        Assert.Contains("My Customisation", Enumerable.Range(0, f.ListBoxControl1.Items.Count).Select(Function(i) CStr(f.ListBoxControl1.Items(i))))
         f.ListBoxControl1.SelectedItem = "My Customisation"
-        Assert.Equal(0, f.ImageListBoxControl1.Items.Count)
-        Dim n = s.Boxes.Said.Count
+        f.ImageListBoxControl1.SelectedIndex = f.ImageListBoxControl1.Items.Count - 1
         s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
-        Assert.Equal({"Please select a valid screen and an icon"}, s.Boxes.Said.Skip(n))
+        Assert.Equal("My Customisation", f.shortcutNameTxtBox.Text)
+        f.shortcutNameTxtBox.Text = "Customise"
+        s.Boxes.Run(Sub() Click(f.saveShortcutBtn))
+    End Sub
+
+    ' My Shortcuts saves a shortcut to an open screen with the icon picked (the last of its list).
+    <Fact>
+    Public Sub MyShortcutsSavesAShortcut()
+        Dim n = s.Boxes.Said.Count
+        SaveShortcut()
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Single(Function(t) t.Text = "My Shortcuts"))
+        Dim rs = Sql("SELECT SCNAME, FORMID, FORMNAME, SCICON FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId)
+        Assert.Equal({"Customise", "My Customisation", "frmCustom", CStr(f.ImageListBoxControl1.Items.Count - 1)}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("Customise", f.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().Single().Text)
+    End Sub
+
+    ' My User Interaction opens again once its tab is closed.
+    <Fact>
+    Public Sub MyUserInteractionOpensAgainOnceClosed()
+        Dim tabs = Function() s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My User Interaction").ToList()
+        For Each p In tabs()
+            p.Dispose()
+        Next
+        For Each i In {1, 2}
+            Dim page = s.Open("User Options", "My User Interaction")
+            Assert.Equal({page}, tabs())
+            Assert.IsType(Of frmUserInteraction)(page.Controls(0))
+            s.Boxes.Run(Sub() s.Main.bbiCloseCurTab.PerformClick())
+            Assert.Empty(tabs())
+        Next
+    End Sub
+
+    ' Lookup Maintenance lists the lookups of the Help Desk edition's Customers and adds a credit
+    ' code.
+    <Fact>
+    Public Sub LookupMaintenanceAddsACreditCode()
+        Dim m = SysMenu()
+        Dim f = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        Assert.Equal({"Country Codes", "Credit Codes", "Manager Codes"}, Enumerable.Range(0, f.GridViewTables.RowCount).Select(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table"))))
+        f.GridViewTables.FocusedRowHandle = 1
+        s.Boxes.Run(Sub() Click(f.btnAddNew))
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "C30")
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Click(f.btnSaveNew)))
+        Assert.Equal("30 days", CStr(Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
+    End Sub
+
+    ' Help Me's HelpDesk request, for a department whose request asks for a room, a printer and the
+    ' software (a text, a list and a multiple choice, set up on Help Desk's Maintenance page): the
+    ' job is logged with what was entered, and the user is told its number.
+    <Fact>
+    Public Sub HelpMeLogsAHelpDeskRequest()
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Desk" OrElse t.Text = "Help Me").ToList()
+            p.Dispose()
+        Next
+        Dim cs = Session.Find(Of frmCustServ)(s.Open("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Dim admin = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        Dim said As New List(Of String)
+        For Each field In {({"Room", "Text", ""}), ({"Printer", "Single Selection", "Laser"}), ({"Software", "Multiple Selection", "Word"})}
+            admin.txtNewType.Text = field(0)
+            admin.listFormat.SelectedItem = field(1)
+            said.AddRange(s.Saying(Sub() Click(admin.bttnAddNewType)))
+            If field(2) = "" Then Continue For
+            admin.gridviewTypes.FocusedRowHandle = Enumerable.Range(0, admin.gridviewTypes.RowCount).Single(Function(i) CStr(admin.gridviewTypes.GetRowCellValue(i, "sDESC")) = field(0))
+            admin.bttnEditAddSub.Text = field(2)
+            said.AddRange(s.Saying(Sub() Invoke(admin.bttnEditAddSub, "OnKeyUp", New KeyEventArgs(Keys.Enter))))
+        Next
+
+        Dim f = Session.Find(Of frmHelpDeskHelpMe)(s.OpenBehindGate("User Options", "Help Me"))
+        f.ComDept.SelectedItem = "Administration"
+        Dim inputs = f.flowTypes.Controls.Cast(Of Control)().Select(Function(p) p.Controls(1)).ToList()
+        inputs(0).Text = "B12"
+        DirectCast(inputs(1), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = "Laser"
+        DirectCast(inputs(2), DevExpress.XtraEditors.CheckedListBoxControl).SetItemChecked(0, True)
+        f.txtNotes.Text = "Out of toner"
+        said.AddRange(s.Saying(Sub() Click(f.btnSendRequest)))
+        ' (with no mail server set up, the confirmation e-mail is not sent)
+        Assert.Equal({"Send this Request?", "Error sending Email.", "Request logged"}, said)
+        Dim job = Sql("SELECT iJOBNO, iJOBINFOID FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Out of toner%")
+        Dim info = Sql("SELECT s.sDESC, i.sTEXT FROM agHELPDESKJOBINFO i JOIN agHELPDESKSUB s ON s.SYSHELPDESKSUB = i.iTYPEID WHERE i.iJOBINFOID = ? ORDER BY s.sDESC", CStr(job.Fields("iJOBINFOID").Value))
+        Dim entered As New List(Of String)
+        Do While Not info.EOF
+            entered.Add(CStr(info.Fields(0).Value) & "=" & If(TypeOf info.Fields(1).Value Is DBNull, "", CStr(info.Fields(1).Value)))
+            info.MoveNext()
+        Loop
+        Assert.Equal({"Laser=", "Room=B12", "Word="}, entered)
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERMESSAGES WHERE SENTTO = ? AND MESSAGE = ?", s.Main.UserId, "Job No " & CStr(job.Fields("iJOBNO").Value) & " has been logged for you and will be Assigned and Prioritised shortly."))
+    End Sub
+
+    ' Runs a control's On... method, as the control does on the user's key or click.
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim t = target.GetType()
+        Dim m As MethodInfo = Nothing
+        While m Is Nothing
+            m = t.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        End While
+        m.Invoke(target, {e})
     End Sub
 
     ' A message in the status bar opens My System Alerts when "system" sent it, and My User
@@ -462,14 +565,11 @@ Public Class SystemOptionsJobs
         Assert.Equal("My User Interaction", s.Main.xtcMain.SelectedTabPage.Text)
     End Sub
 
-    ' The desktop's Show shortcuts shows the user's shortcut tiles (as My Shortcuts saves them), a
+    ' The desktop's Show shortcuts shows the user's shortcut tiles (one saved in My Shortcuts), a
     ' tile opens the screen it names, and Hide shortcuts hides them again; both are kept.
     <Fact>
     Public Sub ShortcutsShowOpenAndHide()
-        Sql("INSERT INTO S3SHORTCUTS (SCNAME, SCICON, USERID, FORMID, SYSSHORTCUTS, FORMNAME, iCOL) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            "Customise", 0, s.Main.UserId, "My Customisation", 920001, "frmCustom", System.Drawing.Color.Black.ToArgb())
-        ' (the program's icons came without their images: the collection gets the one the tile shows)
-        If s.Main.ImageCollection.Images.Count = 0 Then s.Main.ImageCollection.AddImage(New System.Drawing.Bitmap(32, 32))
+        SaveShortcut()
         Dim shown = Function() CBool(Sql("SELECT SHOWSHORTCUTS FROM S3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields(0).Value)
         s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
         s.Boxes.Run(Sub() s.Main.showShortcuts.PerformClick())

@@ -80,7 +80,7 @@ Namespace SqlServerStandIn
             Dim db As String = Nothing
             ' a batch of a procedure's name alone runs it, as EXEC name does
             If Regex.IsMatch(sql, "^\s*[\w.\[\]]+[\s;]*$") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO)\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
-            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'"), Dates(conn), Nothing))
+            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'|\d:\d{2}:\d{2}:\d{1,3}\s*([AP]M\s*)?'", RegexOptions.IgnoreCase), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
                 Record(conn, Declared(Tokens(sql)))
@@ -131,7 +131,7 @@ Namespace SqlServerStandIn
         End Function
 
         ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
-        ' dates (see Dates) lets '' and a time alone meet a datetime column as in SQL Server (see Dated).
+        ' dates (see Dates) lets '', a time alone and hh:mm:ss:mmm meet a datetime column as in SQL Server (see Dated).
         Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing) As String
             Dim lits As New List(Of String), sb As New StringBuilder(), n = 0, i = 0
             ' string literals are set aside, [names] made PostgreSQL's, comments dropped
@@ -147,7 +147,11 @@ Namespace SqlServerStandIn
                     Loop
                     Dim body = sql.Substring(i + 1, Math.Min(j, sql.Length) - i - 1)
                     If c = "["c Then
+                        ' [Name]FROM and AS[Name] are two tokens there: a bare name run into a word is one here
+                        Dim word = Function(x As Char) Char.IsLetterOrDigit(x) OrElse "_@#$".Contains(x)
+                        If sb.Length > 0 AndAlso word(sb(sb.Length - 1)) Then sb.Append(" "c)
                         sb.Append(Ident(body.Replace("]]", "]")))
+                        If j + 1 < sql.Length AndAlso word(sql(j + 1)) Then sb.Append(" "c)
                     Else
                         sb.Append(ChrW(1) & lits.Count & ChrW(2))
                         lits.Add(c & body & c)
@@ -159,6 +163,14 @@ Namespace SqlServerStandIn
                     Dim j = sql.IndexOf("*/", i + 2, StringComparison.Ordinal)
                     i = If(j < 0, sql.Length, j + 2)
                     sb.Append(" "c)
+                ElseIf c = "0"c AndAlso (nx = "x"c OrElse nx = "X"c) AndAlso (i = 0 OrElse Not (Char.IsLetterOrDigit(sql(i - 1)) OrElse sql(i - 1) = "_"c)) Then
+                    ' a binary constant 0x... is PostgreSQL's bytea of those bytes
+                    Dim j = i + 2
+                    Do While j < sql.Length AndAlso Uri.IsHexDigit(sql(j)) : j += 1 : Loop
+                    Dim hex = sql.Substring(i + 2, j - i - 2)
+                    sb.Append(ChrW(1) & lits.Count & ChrW(2))
+                    lits.Add("decode('" & If(hex.Length Mod 2 = 1, "0", "") & hex & "', 'hex')")
+                    i = j
                 ElseIf c = "?"c Then
                     n += 1
                     sb.Append("@p" & n)
@@ -185,6 +197,16 @@ Namespace SqlServerStandIn
                                                                                                                    Dim a = lits(CInt(m.Groups(2).Value)), id = Ident(a.Substring(1, a.Length - 2).Replace("''", "'"))
                                                                                                                    Return If(a(0) = "'"c AndAlso Regex.IsMatch(s, "\bAS\s+" & Regex.Escape(id) & "(?!\w)", Opt), id, m.Value)
                                                                                                                End Function, Opt)
+            ' ORDER BY t.col after a UNION sorts by the first SELECT's item t.col [AS name], as SQL Server takes it
+            ' (PostgreSQL sorts a union only by an output name or position)
+            Dim uo = Regex.Match(s, "\bORDER\s+BY\b([^();]*)$", Opt), un = Regex.Match(s, "\bUNION\b", Opt)
+            If uo.Success AndAlso un.Success AndAlso un.Index < uo.Index AndAlso s.Substring(0, un.Index).Split("("c).Length = s.Substring(0, un.Index).Split(")"c).Length Then
+                Dim first = s.Substring(0, un.Index)
+                s = s.Substring(0, uo.Groups(1).Index) & Regex.Replace(uo.Groups(1).Value, "(\w+)\.(\w+)", Function(m)
+                                                                                                    Dim a = Regex.Match(first, "\b" & Regex.Escape(m.Value) & "\s+AS\s+(""[^""]*""|\w+)", Opt)
+                                                                                                    Return If(a.Success, a.Groups(1).Value, m.Groups(2).Value)
+                                                                                                End Function)
+            End If
             s = Regex.Replace(s, """[^""]*""|\bLIMIT\b", Function(m) If(m.Value(0) = """"c, m.Value, """limit"""), Opt)
             ' a number run into a word (SYSID=12AND ...) ends before it, as SQL Server reads it
             s = Regex.Replace(s, "(?<![\w.""])(\d+(\.\d+)?)(?=[A-Za-z_])", "$1 ")
@@ -284,20 +306,99 @@ Namespace SqlServerStandIn
                 Next
                 s = "SELECT tsql_procedure('" & proc.Groups(2).Value.Replace("'", "''") & "', ARRAY[" & String.Join(", ", types) & "]::text[], $tsql$" & body & "$tsql$)"
             End If
+            s = Objects(s)
             If dates IsNot Nothing Then Dated(s, lits, dates)
             Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
         End Function
 
-        ' SQL Server reads '' as 1900-01-01 and a time alone as that time on 1900-01-01 where it meets a datetime;
-        ' PostgreSQL takes neither. Such a literal (of lits, set aside in s) becomes that whole datetime in
+        ' The objects of SQL Server that PostgreSQL keeps otherwise, in s as the rewrites above leave it.
+        ' INFORMATION_SCHEMA.TABLES is read from sys.information_schema_tables (tsql.sql: the tables named as
+        ' their DDL spelt them, compared without regard to case). CREATE TRIGGER name ON table {AFTER | FOR}
+        ' INSERT | UPDATE | DELETE AS body becomes a PL/pgSQL function name() and a trigger of that name on
+        ' table that runs it once a statement, the statement's rows being the tables inserted and deleted. In
+        ' body DECLARE @v [AS] type makes a variable ("@v"), SELECT @v = x, ... [FROM ...] and SET @v = x set
+        ' it, IF x takes the next statement or BEGIN ... END block, and INSERT runs as it is. DROP TRIGGER
+        ' name drops that function, and so the trigger.
+        Private Shared Function Objects(s As String) As String
+            s = Regex.Replace(s, "\bINFORMATION_SCHEMA\s*\.\s*TABLES\b", "sys.information_schema_tables", Opt)
+            s = Regex.Replace(s, "\bDROP\s+TRIGGER\s+([\w.""]+)", "DROP FUNCTION $1() CASCADE", Opt)
+            ' (a trigger's INSERT AS and DELETE AS may have met the rewrites above of INSERT t and DELETE t)
+            Dim m = Regex.Match(s, "^\s*CREATE\s+TRIGGER\s+([\w.""]+)\s+ON\s+([\w.""]+)\s+(AFTER|FOR)\s+(INSERT|UPDATE|DELETE)\s+((INTO|FROM)\s+)?AS\b(.*?)[\s;]*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not m.Success Then Return s
+            ' what pattern finds in text outside brackets and "names"
+            Dim outside = Function(text As String, pattern As String)
+                              Dim r As New List(Of Match), depth = 0
+                              For Each t As Match In Regex.Matches(text, """[^""]*""|[()]|" & pattern, RegexOptions.IgnoreCase)
+                                  depth += If(t.Value = "(", 1, If(t.Value = ")", -1, 0))
+                                  If depth = 0 AndAlso t.Value <> ")" AndAlso t.Value(0) <> """"c Then r.Add(t)
+                              Next
+                              Return r
+                          End Function
+            Dim vars = Function(text As String) Regex.Replace(text, "@(\w+)", Function(v) """@" & v.Groups(1).Value.ToLowerInvariant() & """")
+            ' the statements one by one (T-SQL needs no ";" between them; the rewrites above may have put one)
+            Dim body = m.Groups(7).Value, parts As New List(Of String), start = 0
+            For Each t In outside(body, "\b(DECLARE|SELECT|SET|IF|BEGIN|END|INSERT)\b|;")
+                If body.Substring(start, t.Index - start).Trim() <> "" Then parts.Add(body.Substring(start, t.Index - start).Trim())
+                start = t.Index + If(t.Value = ";", 1, 0)
+            Next
+            If body.Substring(start).Trim() <> "" Then parts.Add(body.Substring(start).Trim())
+            Dim decls As New StringBuilder(), k = 0, nl = ControlChars.Lf
+            Dim stmt As Func(Of String) = Nothing
+            stmt = Function()
+                       Dim p = parts(k), w = Regex.Match(p, "^\w+").Value.ToUpperInvariant(), r = ""
+                       k += 1
+                       If w = "DECLARE" Then
+                           decls.Append(Regex.Replace(vars(p), "^DECLARE\s+(""@\w+"")\s+(AS\s+)?", "$1 ", RegexOptions.IgnoreCase) & ";" & nl)
+                       ElseIf w = "BEGIN" Then
+                           Do While k < parts.Count AndAlso Not parts(k).Equals("END", StringComparison.OrdinalIgnoreCase)
+                               r &= stmt()
+                           Loop
+                           k += 1
+                       ElseIf w = "IF" Then
+                           r = "IF " & vars(p.Substring(2).Trim()) & " THEN" & nl & stmt() & "END IF;" & nl
+                       ElseIf w = "SET" Then
+                           r = Regex.Replace(vars(p), "^SET\s+(""@\w+"")\s*=", "$1 :=", RegexOptions.IgnoreCase) & ";" & nl
+                       ElseIf w = "SELECT" AndAlso Regex.IsMatch(p, "^SELECT\s+@\w+\s*=", RegexOptions.IgnoreCase) Then
+                           ' SELECT @a = x, @b = y [FROM ...] -> SELECT x, y INTO "@a", "@b" [FROM ...]
+                           Dim list = p.Substring(6), from = outside(list, "\bFROM\b"), into As New List(Of String), values As New List(Of String)
+                           If from.Count > 0 Then list = list.Substring(0, from(0).Index)
+                           Dim items = outside(list, ","), i = 0
+                           For Each item In items.Select(Function(c) c.Index).Concat({list.Length})
+                               Dim a = Regex.Match(list.Substring(i, item - i), "^\s*(@\w+)\s*=(.*)$", RegexOptions.Singleline)
+                               into.Add(vars(a.Groups(1).Value))
+                               values.Add(vars(a.Groups(2).Value.Trim()))
+                               i = item + 1
+                           Next
+                           r = "SELECT " & String.Join(", ", values) & " INTO " & String.Join(", ", into) & " " & vars(p.Substring(6 + list.Length)) & ";" & nl
+                       Else
+                           r = vars(p) & ";" & nl
+                       End If
+                       Return r
+                   End Function
+            Dim code As New StringBuilder()
+            Do While k < parts.Count
+                code.Append(stmt())
+            Loop
+            Dim name = m.Groups(1).Value, ev = m.Groups(4).Value.ToUpperInvariant()
+            Dim rows = If(ev = "INSERT", "NEW TABLE AS inserted", If(ev = "DELETE", "OLD TABLE AS deleted", "NEW TABLE AS inserted OLD TABLE AS deleted"))
+            Return "CREATE FUNCTION " & name & "() RETURNS trigger LANGUAGE plpgsql AS $tsql$" & nl & "DECLARE" & nl & decls.ToString() & "BEGIN" & nl & code.ToString() &
+                   "RETURN NULL;" & nl & "END $tsql$;" & nl & "CREATE TRIGGER " & Regex.Replace(name, "^.*\.", "") & " AFTER " & ev & " ON " & m.Groups(2).Value &
+                   " REFERENCING " & rows & " FOR EACH STATEMENT EXECUTE FUNCTION " & name & "()"
+        End Function
+
+        ' SQL Server reads '' as 1900-01-01, a time alone as that time on 1900-01-01 and hh:mm:ss:mmm (a colon
+        ' before the milliseconds) as hh:mm:ss.mmm where it meets a datetime; PostgreSQL takes none of them.
+        ' Such a literal (of lits, set aside in s) becomes that whole datetime in
         ' col = '...' (<>, <, >, <=, >= too) and as the value of col in INSERT INTO t [(cols)] VALUES (...) or
         ' SELECT ..., where col is a datetime column of a table that s names; '' meeting a whole-number column
-        ' (listed as #col) is 0 there.
+        ' (listed as #col) is 0 there, as is '' AS col in a UNION for such a column or a bit one (?col).
         Private Shared Sub Dated(s As String, lits As List(Of String), dates As Dictionary(Of String, List(Of String)))
             Dim fix = Sub(v As String, whole As Boolean)
                           Dim m = Regex.Match(v, "^\s*\x01(\d+)\x02\s*$")
                           If Not m.Success Then Return
-                          Dim k = CInt(m.Groups(1).Value), t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
+                          Dim k = CInt(m.Groups(1).Value)
+                          lits(k) = Regex.Replace(lits(k), "(\d:\d{2}:\d{2}):(\d{1,3})(?=\s*([AP]M\s*)?'$)", Function(x) x.Groups(1).Value & "." & x.Groups(2).Value.PadLeft(3, "0"c), RegexOptions.IgnoreCase)
+                          Dim t = Regex.Match(lits(k), "^'(\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*)?'$", RegexOptions.IgnoreCase)
                           If whole Then
                               If lits(k) = "''" Then lits(k) = "0"
                           ElseIf t.Success Then
@@ -312,6 +413,13 @@ Namespace SqlServerStandIn
                 Dim col = m.Groups(1).Value.ToLowerInvariant()
                 If cols.Contains(col) OrElse cols.Contains("#" & col) Then fix(m.Groups(3).Value, cols.Contains("#" & col))
             Next
+            ' '' AS col in a UNION, col a bit or whole-number column: the union takes the column's type, where '' is 0
+            If Regex.IsMatch(s, "\bUNION\b", Opt) Then
+                For Each m As Match In Regex.Matches(s, "(\x01\d+\x02)\s+AS\s+""?(\w+)", Opt)
+                    Dim col = m.Groups(2).Value.ToLowerInvariant(), k = CInt(m.Groups(1).Value.Trim(ChrW(1), ChrW(2)))
+                    If lits(k) = "''" AndAlso (cols.Contains("?" & col) OrElse cols.Contains("#" & col)) Then lits(k) = If(cols.Contains("?" & col), "false", "0")
+                Next
+            End If
             For Each m As Match In Regex.Matches(s, "\bINSERT\s+INTO\s+([\w""]+\.)*""?(\w+)""?\s*(\(([^()]*)\))?\s*(VALUES\s*\(|SELECT\b)", Opt)
                 If Not dates.TryGetValue(m.Groups(2).Value.ToLowerInvariant(), c) Then Continue For
                 Dim e As Integer, vals = Args(s, m.Index + m.Length, e)
@@ -323,7 +431,7 @@ Namespace SqlServerStandIn
             Next
         End Sub
 
-        ' table -> its columns in order, a datetime column by name, a whole-number one as #name and any other as
+        ' table -> its columns in order, a datetime column by name, a whole-number one as #name, a bit one as ?name and any other as
         ' "" (for Dated), read from
         ' the catalog views of tsql.sql when first needed, again after a CREATE or ALTER TABLE
         Private Shared ReadOnly datetimes As New Dictionary(Of String, Dictionary(Of String, List(Of String)))
@@ -334,7 +442,7 @@ Namespace SqlServerStandIn
             End SyncLock
             d = New Dictionary(Of String, List(Of String))
             Try
-                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE WHEN c.xtype = 61 THEN lower(c.name)::text WHEN c.xtype IN (48, 52, 56, 127) THEN '#' || lower(c.name) ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
+                Using c As New NpgsqlCommand("SELECT lower(o.name)::text, CASE WHEN c.xtype = 61 THEN lower(c.name)::text WHEN c.xtype IN (48, 52, 56, 127) THEN '#' || lower(c.name) WHEN c.xtype = 104 THEN '?' || lower(c.name) ELSE '' END FROM sys.sysobjects o JOIN sys.syscolumns c ON c.id = o.id ORDER BY o.id, c.colid", conn), r = c.ExecuteReader()
                     Do While r.Read()
                         If Not d.ContainsKey(r.GetString(0)) Then d(r.GetString(0)) = New List(Of String)
                         d(r.GetString(0)).Add(r.GetString(1))

@@ -53,6 +53,15 @@ SELECT tsql_once('CREATE OPERATOR dbo.<> (LEFTARG = integer, RIGHTARG = text, FU
 SELECT tsql_once('CREATE OPERATOR dbo.~~ (LEFTARG = integer, RIGHTARG = text, FUNCTION = tsql_intlike)');
 SELECT tsql_once('CREATE OPERATOR dbo.!~~ (LEFTARG = integer, RIGHTARG = text, FUNCTION = tsql_intnotlike)');
 
+-- text goes into a number column as SQL Server converts it (also a ? value, which DISTINCT or UNION makes text)
+DO $$ DECLARE s text; t text; BEGIN
+  FOREACH s IN ARRAY ARRAY['text', 'varchar', 'bpchar', 'citext'] LOOP
+    FOREACH t IN ARRAY ARRAY['smallint', 'integer', 'bigint', 'real', 'double precision', 'numeric'] LOOP
+      PERFORM tsql_once(format('CREATE CAST (%s AS %s) WITH INOUT AS ASSIGNMENT', s, t));
+    END LOOP;
+  END LOOP;
+END $$;
+
 -- + joins strings; a date plus or minus a number moves it by days
 CREATE OR REPLACE FUNCTION tsql_dateadd_days(timestamp, numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS 'SELECT $1 + $2 * interval ''1 day''';
 CREATE OR REPLACE FUNCTION tsql_datesub_days(timestamp, numeric) RETURNS timestamp LANGUAGE sql IMMUTABLE AS 'SELECT $1 - $2 * interval ''1 day''';
@@ -92,6 +101,7 @@ CREATE OR REPLACE FUNCTION isnull(boolean, text) RETURNS boolean LANGUAGE sql IM
 CREATE OR REPLACE FUNCTION isnull(timestamp, text) RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT coalesce($1, tsql_datetime($2))';
 CREATE OR REPLACE FUNCTION isnull(citext, integer) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2::text::citext)';
 CREATE OR REPLACE FUNCTION isnull(citext, text) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2::citext)';
+CREATE OR REPLACE FUNCTION isnull(integer, text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, nullif(trim($2), '''')::integer, 0)';
 CREATE OR REPLACE FUNCTION len(text) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim($1))';
 CREATE OR REPLACE FUNCTION round(double precision, integer) RETURNS double precision LANGUAGE sql IMMUTABLE AS 'SELECT round($1::numeric, $2)::double precision';
 CREATE OR REPLACE FUNCTION year(timestamp) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT extract(year FROM $1)::integer';
@@ -138,6 +148,8 @@ CREATE OR REPLACE FUNCTION datepart(unit text, d timestamp) RETURNS integer LANG
 CREATE OR REPLACE FUNCTION datename(unit text, d timestamp) RETURNS text LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE tsql_unit(unit) WHEN 'month' THEN to_char(d, 'FMMonth') WHEN 'weekday' THEN to_char(d, 'FMDay')
     ELSE datepart(unit, d)::text END $$;
+-- (of a date written as a string, which SQL Server reads as a datetime there)
+CREATE OR REPLACE FUNCTION datename(unit text, d text) RETURNS text LANGUAGE sql STABLE AS 'SELECT datename(unit, tsql_datetime(d))';
 -- the styles of CONVERT(type, date, style) (SqlServer.vb makes it CAST(tsql_style(date, style) AS type))
 CREATE OR REPLACE FUNCTION tsql_style(d timestamp, style integer) RETURNS text LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE style
@@ -219,3 +231,10 @@ CREATE OR REPLACE FUNCTION object_id(name text) RETURNS integer LANGUAGE sql STA
 CREATE OR REPLACE VIEW dbo.sysobjects AS SELECT * FROM sys.sysobjects;
 CREATE OR REPLACE VIEW dbo.syscolumns AS SELECT * FROM sys.syscolumns;
 GRANT SELECT ON sys.types, sys.sysobjects, sys.syscolumns, sys.sysindexkeys TO PUBLIC;
+-- INFORMATION_SCHEMA.TABLES as SQL Server gives it: the program's tables and views, named as their DDL spelt them
+-- and compared without regard to case (SqlServer.vb reads INFORMATION_SCHEMA.TABLES from this view)
+CREATE OR REPLACE VIEW sys.information_schema_tables AS
+  SELECT current_database()::sysname AS table_catalog, 'dbo'::sysname AS table_schema, name AS table_name,
+    (CASE xtype WHEN 'V' THEN 'VIEW' ELSE 'BASE TABLE' END)::citext AS table_type
+  FROM sys.sysobjects;
+GRANT SELECT ON sys.information_schema_tables TO PUBLIC;
