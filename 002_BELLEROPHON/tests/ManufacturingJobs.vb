@@ -7,52 +7,149 @@ Public Class ManufacturingJobs
     Private ReadOnly s As HelpdeskSession
 
     Private Shared seeded As frmBellerophon
+    ' The batches the fixture sends: the Beam Saw's (order LEG-3) and the Panel Saw's (order LEG-4).
+    Private Shared beamBatch, panelBatch As String
+    Private Shared bomRow As Integer = 900900
 
-    ' Once a session: what Machine Management writes for a machine group (the default one) and its
-    ' two machines, and the orders and batches below.
+    ' Once a session: stock types, a customer, a colour, a range, a made-in base unit of two panels
+    ' and a door and a tall unit of three shelves (as Stock Records writes them), and four live
+    ' orders of them (as Sales Orders writes them): a normal one past its amend period, a service one
+    ' on order, and two normal ones that the screens below batch. Then, through the screens, what a
+    ' user enters before the jobs: Machine Management's machine group (the default one) and its two
+    ' saws, which make units of panels and doors; Process Planning's White in Monday's first slot of
+    ' the Beam Saw; and Process Lists' batches: LEG-3 exploded and sent to the Beam Saw, LEG-4 to the
+    ' Panel Saw.
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
-            900201, "Cutting", "True", "Fewest jobs", 1000)
-        For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
-            Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
-                "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
+        For Each t In {New Object() {900321, "1", "Units"}, New Object() {900324, "2", "Panels"}, New Object() {900325, "3", "Doors"}}
+            Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", t(0), t(1), t(2), "True")
         Next
-        ' The machines make units of panels and doors (Machine Management's product and part types).
-        For Each m In {900211, 900212}
-            Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
-            For Each t In {"2", "3"}
-                Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
-            Next
-        Next
-        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three live
-        ' orders of that unit as Sales Orders writes them: a normal one past its amend period, a
-        ' service one on order, and a normal one batched onto the Beam Saw (its saw list rows, as
-        ' batching writes them).
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            900331, 900331, "BU600", "Base unit 600", "Base unit 600mm", 900321, "True")
-        For Each o In {New Object() {900341, "1", "3", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
-            Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                o(0), 900301, 1, Today.ToString("MM/dd/yyyy"), 3, o(2), o(3), o(4))
-            Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
-                o(0), o(0), 900311, Today.AddDays(14).ToString("MM/dd/yyyy"), Today.AddDays(14).ToString("MM/dd/yyyy"))
-            Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
+        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900315, "Classic", "CLS", "True")
+        Item(900331, "BU600", "Base unit 600", "Base unit 600mm", 900321)
+        Item(900801, "PN600", "Panel 600", "Panel 600", 900324, 600, 720)
+        Item(900802, "DR600", "Door 600", "Door 600", 900325, 597, 715)
+        Item(900803, "SH500", "Shelf 500", "Shelf 500", 900324, 500, 280)
+        Item(900804, "TU500", "Tall unit 500", "Tall unit 500", 900321)
+        Bom(900331, 900801, 2)
+        Bom(900331, 900802, 1)
+        Bom(900804, 900803, 3)
+        For Each o In {New Object() {900341, "1", "LEG-1", 14, 900331, 2}, New Object() {900342, "2", "LEG-2", 14, 900331, 2},
+                       New Object() {900343, "1", "LEG-3", 14, 900331, 2}, New Object() {900344, "1", "LEG-4", -1, 900804, 1}}
+            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, 900315, Nothing))
         Next
-        ' (A second batch, on the Panel Saw, is all cut.)
-        For Each b In {New Object() {900351, 900212, 2, 3, 900361}, New Object() {900352, 900212, 2, 0, 900361}, New Object() {900353, 900211, 3, 3, 900362}}
-            Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                b(0), b(1), 900311, 900331, b(2), b(3), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, b(4), 1, "False")
+
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        ' (a second group, so that the default box can be ticked)
+        AddInPopUp(m.BtnAddGroup, "Cutting", Nothing)
+        AddInPopUp(m.BtnAddGroup, "Edging", Nothing)
+        s.Boxes.Run(Sub() m.GVGroup.FocusedRowHandle = Enumerable.Range(0, m.GVGroup.RowCount).Single(Function(i) CStr(m.GVGroup.GetRowCellValue(i, "Machine Group")) = "Cutting"))
+        m.ChkDefaultGroup.Checked = True
+        s.Boxes.Run(Sub() m.BtnGroupSave.PerformClick())
+        For Each saw In {"Beam Saw", "Panel Saw"}
+            AddInPopUp(m.BtnAddMac, saw, "Cutting")
+            ' (Amend writes the name with a space after it.)
+            Dim focus = Sub() s.Boxes.Run(Sub() m.GVMachines.FocusedRowHandle = Enumerable.Range(0, m.GVMachines.RowCount).Single(Function(i) CStr(m.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = saw))
+            focus()
+            ' its capacity: 500 parts a week, 100 a day, counted in the group's
+            m.TxtCapacity.Text = "500"
+            m.ChkIncludeCap.Checked = True
+            For Each day In {m.txtMon, m.TxtTue, m.txtWed, m.txtThur, m.TxtFri}
+                day.Text = "100"
+            Next
+            s.Boxes.Run(Sub() m.BtnAmendMac.PerformClick())
+            focus()
+            For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}, New With {.Button = m.BtnAddPart, .Code = "3"}}
+                WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                                                Sub(d)
+                                                    d.cboxType.SelectedValue = type.Code
+                                                    d.BtnAdd.PerformClick()
+                                                End Sub)
+            Next
         Next
-        For Each b In {900361, 900362}
-            Sql("INSERT INTO s3ORDERBATCH (ORDERID, BATCHNO, QTY, CHECKIN) VALUES (?, ?, ?, ?)", 900343, b, 1, 0)
-        Next
+
+        Dim p = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
+        PlanSlot(p, "Beam Saw", p.tbMon1, p.tbMon1Perc, "100")
+
+        beamBatch = ExplodeAndSend(900343, "Beam Saw")
+        panelBatch = ExplodeAndSend(900344, "Panel Saw")
     End Sub
+
+    ' A stock item as Stock Records writes it: its description, and its own row in its bill of
+    ' materials; a part (given its sizes) also its structure, in the standard material, and its
+    ' White colour and levels.
+    Private Sub Item(ByVal id As Integer, ByVal code As String, ByVal shortDesc As String, ByVal desc As String, ByVal type As Integer, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0)
+        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", id, id, code, shortDesc, desc, type, "True")
+        Bom(id, id, 1)
+        If x = 0 Then Return
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", id, id, x, y, 18, 1)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", id + 10, id, 900311)
+        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, 0, 0, 0, 0, 0)", id + 20, id, id + 10)
+    End Sub
+
+    ' A row of a bill of materials, as Stock Records writes it.
+    Private Sub Bom(ByVal parent As Integer, ByVal child As Integer, ByVal qty As Integer)
+        bomRow += 1
+        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, ?, 0)", bomRow, parent, child, qty)
+    End Sub
+
+    ' A live order of one line, in White, as Sales Orders writes it, due in the days given.
+    Private Sub Order(ByVal id As Integer, ByVal orderType As String, ByVal progress As Integer, ByVal legacy As String, ByVal dueIn As Integer, ByVal item As Integer, ByVal qty As Integer, Optional ByVal range As Object = Nothing)
+        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+            id, 900301, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
+            id, id, 900311, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", id, id, 1, orderType)
+        If range Is Nothing Then
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", id, id, item, qty, 900311)
+        Else
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", id, id, item, qty, 900311, range)
+        End If
+    End Sub
+
+    ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
+    ' machine of a group.
+    Private Sub AddInPopUp(ByVal button As DevExpress.XtraEditors.SimpleButton, ByVal name As String, ByVal group As String)
+        WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
+                                            Sub(d)
+                                                d.TxtGroup.Text = name
+                                                If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
+                                                d.BtnAddGroup.PerformClick()
+                                                If d.Visible Then d.BtnCancel.PerformClick()
+                                            End Sub)
+    End Sub
+
+    ' Picks a machine in a list of machines (their names as Machine Management keeps them).
+    Private Shared Sub Pick(ByVal list As DevExpress.XtraEditors.ComboBoxEdit, ByVal machine As String)
+        list.SelectedItem = list.Properties.Items.Cast(Of Object)().Single(Function(i) CStr(i).Trim() = machine)
+    End Sub
+
+    ' Process Planning, the machine picked: a slot double-clicked, a colour (White) picked from the
+    ' list it shows, and the slot's share typed into its % box.
+    Private Sub PlanSlot(ByVal f As frmManuCutSched, ByVal machine As String, ByVal slot As TextBox, ByVal share As TextBox, ByVal percent As String)
+        s.Boxes.Run(Sub() Pick(f.cutCapPlanDropDown, machine))
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(slot, {EventArgs.Empty}))
+        s.Boxes.Run(Sub() f.tbSelect.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "White").Selected = True)
+        s.Boxes.Run(Sub() share.Text = percent)
+    End Sub
+
+    ' Process Lists: the order picked and exploded, then its parts (Monday's plan of the Beam Saw)
+    ' sent to a machine; gives the batch they went in and what the boxes said while sending.
+    Private Function ExplodeAndSend(ByVal order As Integer, ByVal machine As String, Optional ByRef said As List(Of String) = Nothing) As String
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = order.ToString)
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
+        Pick(f.SawToSendDropDown, machine)
+        Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+        said = s.Saying(Sub() f.tbSendToSaw.PerformClick())
+        Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+    End Function
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
         Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
@@ -102,29 +199,34 @@ Public Class ManufacturingJobs
         Assert.True(done, GetType(T).Name & " did not show")
     End Sub
 
+    ' A user's click on a grid's tick box, in the row and column given.
+    Private Sub TickCell(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal row As Integer, ByVal column As String)
+        Dim table = grid.Controls.OfType(Of DataGridView)().Single()
+        Dim cell = table.Rows(row).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = column)
+        s.Boxes.Run(Sub()
+                        table.CurrentCell = cell
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {New DataGridViewCellEventArgs(cell.ColumnIndex, row)})
+                    End Sub)
+    End Sub
+
     ' Machine Management adds machine groups and machines through its pop-up, as a user does, and a
-    ' product type the machine makes; a group with no name is refused.
+    ' product type the machine makes; a group with no name is refused, and a new group is shown by
+    ' colour.
     <Fact>
     Public Sub MachineManagementAddsGroupsAndMachines()
         Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
-        Dim add = Sub(button As DevExpress.XtraEditors.SimpleButton, name As String, group As String)
-                      WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
-                                                          Sub(d)
-                                                              d.TxtGroup.Text = name
-                                                              If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
-                                                              d.BtnAddGroup.PerformClick()
-                                                              If d.Visible Then d.BtnCancel.PerformClick()
-                                                          End Sub)
-                  End Sub
         Dim n = s.Boxes.Said.Count
-        add(f.BtnAddGroup, "", Nothing)
+        AddInPopUp(f.BtnAddGroup, "", Nothing)
         Assert.Equal({"Assign the group a name by typing in the box"}, s.Boxes.Said.Skip(n))
         Dim groups = f.GVGroup.RowCount, machines = f.GVMachines.RowCount
-        add(f.BtnAddGroup, "Saws", Nothing)
-        add(f.BtnAddGroup, "Edgers", Nothing)
+        AddInPopUp(f.BtnAddGroup, "Saws", Nothing)
+        AddInPopUp(f.BtnAddGroup, "Edgers", Nothing)
         Assert.Equal(groups + 2, f.GVGroup.RowCount)
-        add(f.BtnAddMac, "Saw 1", "Saws")
-        add(f.BtnAddMac, "Edger 1", "Edgers")
+        s.Boxes.Run(Sub() f.GVGroup.FocusedRowHandle = Enumerable.Range(0, f.GVGroup.RowCount).Single(Function(i) CStr(f.GVGroup.GetRowCellValue(i, "Machine Group")) = "Saws"))
+        Assert.Equal("Colour", Convert.ToString(f.cbDispType.EditValue))
+        Assert.Equal({"Colour", "Colour"}, Rows("SELECT sDISPTYPE FROM agMACHINEGROUPS WHERE sGROUPNAME IN (?, ?)", "Saws", "Edgers"))
+        AddInPopUp(f.BtnAddMac, "Saw 1", "Saws")
+        AddInPopUp(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
         Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
@@ -160,16 +262,16 @@ Public Class ManufacturingJobs
         Assert.Equal({"SO900341", "SO900343"}, listed.Where(Function(t) t.StartsWith("SO9003")).OrderBy(Function(t) t))
     End Sub
 
-    ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
+    ' Batch Schedule shows the Beam Saw's batch of six parts, none of them cut yet.
     <Fact>
     Public Sub BatchScheduleShowsTheMachinesBatch()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmBatchSched)(Open("Batch Schedule"))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Beam Saw", f.MachineRefreshDropdown.Text)
+        Assert.Equal("Beam Saw", f.MachineRefreshDropdown.Text.Trim())
         Assert.Equal(1, f.lbBatchShed.Items.Count)
-        Assert.Equal({"900361", "White", "4", "2", "2", "Cutting"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
-        Assert.Equal("Total Parts : 4", f.lTot.Text)
+        Assert.Equal({beamBatch, "White", "6", "0", "6", "Not Cut"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
+        Assert.Equal("Total Parts : 6", f.lTot.Text)
     End Sub
 
     ' Process Planning opens on the default machine group and ranks the colours waiting to be cut.
@@ -180,6 +282,18 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Cutting", f.groupcombo.Text)
         Assert.Equal({"White", "100.00"}, {1, 2}.Select(Function(i) f.lvColorRank.Items(0).SubItems(i).Text))
+    End Sub
+
+    ' Process Planning plans a colour for a slot of a machine's day: the slot double-clicked, White
+    ' picked and its share typed in the % box (here Thursday's second slot of the Panel Saw, at 40%).
+    <Fact>
+    Public Sub ProcessPlanningPlansAColourForASlot()
+        Dim f = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
+        Dim n = s.Boxes.Said.Count
+        PlanSlot(f, "Panel Saw", f.tbThu2, f.tbThu2Perc, "40")
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"White", "Capacity not at Maximum by 60%"}, {f.tbThu2.Text, f.tbThuError.Text})
+        Assert.Equal({"4|2|900311|40"}, Rows("SELECT p.DAYOFWEEK, p.SLOTNO, p.COLOUR, p.PARTCAPPERC FROM s3CUTPLAN p JOIN agMACHINES m ON m.sSYSMACHINES = p.SAWNO WHERE RTRIM(m.sMNAME) = ?", "Panel Saw"))
     End Sub
 
     ' New Process Planning opens on the default machine group with the colour ranking.
@@ -194,7 +308,8 @@ Public Class ManufacturingJobs
         Assert.Equal(100.0, CDbl(f.gvColRank.GetRowCellValue(0, "RANK")))
     End Sub
 
-    ' Machine Lists and Machine Queues show the first machine's list of parts still to process.
+    ' Machine Lists and Machine Queues show the first machine's list of parts still to process: the
+    ' Beam Saw's panels and doors.
     <Theory>
     <InlineData("Machine Lists")>
     <InlineData("Machine Queues")>
@@ -202,9 +317,9 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmMachines)(Open(item))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Beam Saw", f.machineDropDown.Text)
-        Assert.Equal("2 parts remaining on list", f.lRemain.Text)
-        Assert.Equal(1, f.GridView2.RowCount)
+        Assert.Equal("Beam Saw", f.machineDropDown.Text.Trim())
+        Assert.Equal("6 parts remaining on list", f.lRemain.Text)
+        Assert.Equal(2, f.GridView2.RowCount)
         Assert.Equal(item = "Machine Lists", f.PanelControl3.Visible)
     End Sub
 
@@ -216,20 +331,35 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim queues = Session.Find(Of frmBatchQueue)(page).pMain.Controls.OfType(Of frmBatchQueues)().ToList()
         Assert.Equal(2, queues.Count)
-        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = "900361"))
-        Assert.Equal("900361", beam.lbBatchShed.Items(0).SubItems(1).Text)
-        Assert.Equal("Parts : 4", beam.lTot.Text)
+        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = beamBatch))
+        Assert.Equal({beamBatch}, beam.lbBatchShed.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal("Parts : 6", beam.lTot.Text)
     End Sub
 
-    ' Quality Control lists the batches whose parts are all cut, none of them checked yet, and
-    ' saves the parts of a ticked batch as accepted.
+    ' Machine Lists marks the parts ticked on a machine's list as processed (Processing, then
+    ' Processed): the Panel Saw's batch of shelves; Quality Control then lists that batch, all its
+    ' parts cut and none checked yet, and saves the ticked parts as accepted.
     <Fact>
-    Public Sub QualityControlAcceptsACutBatchsParts()
+    Public Sub QualityControlAcceptsTheProcessedParts()
+        Dim m = Session.Find(Of frmMachines)(Open("Machine Lists"))
+        s.Boxes.Run(Sub() Pick(m.machineDropDown, "Panel Saw"))
+        ' (the list comes again after each button, unticked)
+        Dim tick = Sub()
+                       For Each i In Enumerable.Range(0, m.GridView2.RowCount).Where(Function(r) Convert.ToString(m.GridView2.GetRowCellValue(r, "Batch")) = panelBatch).ToList()
+                           TickCell(m.GridControl2, i, "CHECK")
+                       Next
+                   End Sub
+        tick()
+        Assert.Equal({"Cutting 3 Parts, 0.42 m2 of material required"}, s.Saying(Sub() m.btProcessing.PerformClick()))
+        Assert.Equal({"2"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
+        tick()
+        Assert.Empty(s.Saying(Sub() m.btProcessed.PerformClick()))
+        Assert.Equal({"3"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1, f.gvBatches.RowCount)
-        Assert.Equal({"900362", "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
+        Assert.Equal({panelBatch, "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
         ' Tick the batch, list its parts, tick them, set them Accepted and save.
         For Each b In {f.BtnSelect, f.BtnRefresh, f.BtnPartsTick}
             s.Boxes.Run(Sub() b.PerformClick())
@@ -239,7 +369,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnSetStatus.PerformClick())
         s.Boxes.Run(Sub() f.BtnPartsSave.PerformClick())
         Assert.Equal({"The ticked parts status's have been changed."}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"1"}, Rows("SELECT QUALITY FROM s3SAWLIST WHERE SYSID = ?", 900353))
+        Assert.Equal({"1"}, Rows("SELECT DISTINCT QUALITY FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
     End Sub
 
     ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
@@ -247,11 +377,11 @@ Public Class ManufacturingJobs
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged)
         Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900311, 900331, 1, 900361, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
+            900311, 900801, 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
         Assert.Equal("White", f.lvMissing.Items(0).Text)
-        Assert.Equal({"1", "System Administrator", "Damaged", "900361"}, {3, 7, 9, 10}.Select(Function(i) f.lvMissing.Items(0).SubItems(i).Text))
+        Assert.Equal({"1", "System Administrator", "Damaged", beamBatch}, {3, 7, 9, 10}.Select(Function(i) f.lvMissing.Items(0).SubItems(i).Text))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbSend.PerformClick())
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
@@ -299,11 +429,12 @@ Public Class ManufacturingJobs
                        New Object() {900533, "DF500", "Door sprayed 500", 500, 715, 18}, New Object() {900534, "DU600", "Dresser unit 600", 600, 720, 560}}
             Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(2), 900321, "True")
             Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), p(5), 1)
+            Bom(CInt(p(0)), CInt(p(0)), 1)
         Next
         Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900535, 900532, 900521, Now.ToString("MM/dd/yyyy HH:mm:ss"))
         Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900536, 900533, 900522, Now.ToString("MM/dd/yyyy HH:mm:ss"))
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900537, 900534, 900532, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900538, 900534, 900533, 2)
+        Bom(900534, 900532, 1)
+        Bom(900534, 900533, 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
@@ -337,8 +468,9 @@ Public Class ManufacturingJobs
         For Each p In {New Object() {900731, "MU720", "Mullion 720", 720, 40, 2}, New Object() {900732, "GU500", "Glazed unit 500", 500, 720, 1}}
             Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), 900321, "True")
             Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), 18, p(5))
+            Bom(CInt(p(0)), CInt(p(0)), 1)
         Next
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900733, 900732, 900731, 1)
+        Bom(900732, 900731, 1)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900741, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
@@ -403,36 +535,22 @@ Public Class ManufacturingJobs
     End Sub
 
     ' Process Lists' Explode batches a picked order: the made-in parts of its units' bills of
-    ' materials go into the parts to process, and the order is batched and off the list.
+    ' materials go into the parts to process, and the order is batched and off the list; Send then
+    ' puts the parts of the planned colour on a machine's list as a new batch, linked to the order.
     <Fact>
-    Public Sub ProcessListsExplodesAnOrderIntoItsParts()
-        ' A tall unit made of three shelves (as Stock Records keeps them, the shelf stocked in
-        ' White), a range, and an overdue normal order of one tall unit in that range.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900623, "2", "Shelves")
-        For Each p In {New Object() {900633, "SH500", "Shelf 500", 900623}, New Object() {900634, "TU500", "Tall unit 500", 900321}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
-        Next
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900633, 900633, 500, 280, 18, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900635, 900634, 900633, 3)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900636, 900633, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900637, 900633, 900636, 0, 0, 0, 0, 0)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900641, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-6", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900641, 900641, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900641, 900641, 1, 1)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900638, "Classic", "CLS", "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900641, 900641, 900634, 1, 900311, 900638)
-        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
-        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
-        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = "900641")
-        f.lvOrders.ClearSelection()
-        row.Selected = True
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
-        Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|900633|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900641))
+    Public Sub ProcessListsExplodesAnOrderAndSendsItsPartsToAMachine()
+        ' An overdue normal order of one base unit (two panels and a door).
+        Order(900641, "1", 3, "LEG-6", -1, 900331, 1, 900315)
+        Dim said As List(Of String) = Nothing
+        Dim batch = ExplodeAndSend(900641, "Panel Saw", said)
+        Assert.Empty(said)
         Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900641))
+        Assert.Equal({"900801|2|1", "900802|1|1"}, Rows("SELECT s.PART, s.QTY, s.CUTSTATUS FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.BATCHNO = ? AND RTRIM(m.sMNAME) = ? ORDER BY 1", batch, "Panel Saw"))
+        Assert.Equal({"900641"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
+        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", 900641))
+        Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
         Assert.DoesNotContain("900641", f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
+        Assert.Equal(0, f.lvCutList.Items.Count)
     End Sub
 
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
@@ -478,61 +596,33 @@ Public Class ManufacturingJobs
     End Sub
 
     ' New Process List's Explode batches a picked order: the made-in parts of its units' bills of
-    ' materials go into the parts to process, and the order is batched.
+    ' materials go into the parts to process; Send then puts the parts of the colour planned for the
+    ' day (Process Planning's slot) on a machine's list as a new batch, linked to the order.
     <Fact>
-    Public Sub NewProcessListExplodesAnOrderIntoItsParts()
-        ' A wall unit made of two panels (as Stock Records keeps them, the panel stocked in White),
-        ' a range, and an overdue normal order of one wall unit in that range.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900323, "2", "Panels")
-        For Each p In {New Object() {900333, "PN500", "Panel 500", 900323}, New Object() {900334, "WU500", "Wall unit 500", 900321}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
-        Next
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900333, 900333, 500, 300, 18, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900335, 900334, 900333, 2)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900336, 900333, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900337, 900333, 900336, 0, 0, 0, 0, 0)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900344, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-4", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900344, 900344, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900344, 900344, 1, 1)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900338, "Shaker", "SHK", "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900344, 900344, 900334, 1, 900311, 900338)
+    Public Sub NewProcessListExplodesAnOrderAndSendsItsPartsToAMachine()
+        ' An overdue normal order of one tall unit (three shelves).
+        Order(900644, "1", 3, "LEG-8", -1, 900804, 1, 900315)
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
-        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900344")
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900644")
         f.GVorders.ClearSelection()
         f.GVorders.SelectRow(row)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|900333|2"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900344))
-        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900344))
-    End Sub
-
-    ' New Process List sends the parts to process of a colour planned for the day (Process
-    ' Planning's slot) to a machine as a new batch.
-    <Fact>
-    Public Sub NewProcessListSendsThePlannedColourToAMachine()
-        ' A made-in door (as Stock Records keeps it), three of them to process for the batched
-        ' order (as Explode writes them), and White planned in Monday's first slot of the Beam Saw.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900423, "3", "Doors")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, "DR500", "Door 500", 900423, "True")
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, 500, 700, 18, 1)
-        Sql("INSERT INTO s3ORDERBOM (COLORID, PARTID, QTY, ORDERID, RANGEID) VALUES (?, ?, ?, ?, ?)", 900311, 900433, 3, 900343, 0)
-        Sql("INSERT INTO s3CUTPLAN (SYSID, COLOUR, DAYOFWEEK, PARTCAP, PARTCAPPERC, SAWNO, SLOTNO) VALUES (?, ?, ?, ?, ?, ?, ?)", 900439, 900311, 1, 100, 100, 900212, 1)
-        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        Assert.Equal({"900311|900803|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900644))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)
         s.Boxes.Run(Sub() f.cbi1.Checked = True)
-        Dim row = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = "900433")
-        Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(row, "QTY")))
-        f.SawToSendDropDown.SelectedItem = "Panel Saw"
-        Dim n = s.Boxes.Said.Count
+        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = "900803")
+        Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(part, "QTY")))
+        Pick(f.SawToSendDropDown, "Panel Saw")
+        n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbsendtosaw.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Dim sent = Rows("SELECT SAW, COLOUR, QTY, CUTSTATUS, BATCHNO FROM s3SAWLIST WHERE PART = ?", 900433)
-        Assert.Equal("900211|900311|3|1", String.Join("|", sent.Single().Split("|"c).Take(4)))
-        Assert.Contains("900343|" & sent.Single().Split("|"c)(4), Rows("SELECT ORDERID, BATCHNO FROM s3ORDERBATCH"))
-        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE PARTID = ?", 900433))
+        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", 900803, "Panel Saw").Except({panelBatch}).Single()
+        Assert.Equal({"900644"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", 900644))
     End Sub
 End Class
