@@ -39,7 +39,7 @@ Public Class ManufacturingJobs
         Bom(900804, 900803, 3)
         For Each o In {New Object() {900341, "1", "LEG-1", 14, 900331, 2}, New Object() {900342, "2", "LEG-2", 14, 900331, 2},
                        New Object() {900343, "1", "LEG-3", 14, 900331, 2}, New Object() {900344, "1", "LEG-4", -1, 900804, 1}}
-            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, 900315, Nothing))
+            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, 900315, 0))
         Next
 
         Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
@@ -96,14 +96,15 @@ Public Class ManufacturingJobs
         Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, ?, 0)", bomRow, parent, child, qty)
     End Sub
 
-    ' A live order of one line, in White, as Sales Orders writes it, due in the days given.
-    Private Sub Order(ByVal id As Integer, ByVal orderType As String, ByVal progress As Integer, ByVal legacy As String, ByVal dueIn As Integer, ByVal item As Integer, ByVal qty As Integer, Optional ByVal range As Object = Nothing)
+    ' A live order of one line, in White (and a range, where one is given), as Sales Orders writes
+    ' it, due in the days given.
+    Private Sub Order(ByVal id As Integer, ByVal orderType As String, ByVal progress As Integer, ByVal legacy As String, ByVal dueIn As Integer, ByVal item As Integer, ByVal qty As Integer, Optional ByVal range As Integer = 0)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             id, 900301, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
             id, id, 900311, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", id, id, 1, orderType)
-        If range Is Nothing Then
+        If range = 0 Then
             Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", id, id, item, qty, 900311)
         Else
             Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", id, id, item, qty, 900311, range)
