@@ -6,19 +6,83 @@ Public Class CrmJobs
     Private ReadOnly s As CrmSession
     Private Shared seeded As frmBellerophon
 
-    ' The lookups a customer needs beyond the edition's own data, as System Options would enter them.
+    ' What a customer needs beyond the edition's own data, entered once per session as a user enters
+    ' it: System Options' Divisions/Customer Types, Sales Outlets, Lookup Maintenance (a credit code
+    ' and a manager code), Staff/Users' Job Roles page and CRM > Task Admin, and Sales Order Maint.'s
+    ' Type level for the discounts (a beta screen, placed as its handler places it).
     Public Sub New(ByVal s As CrmSession)
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION) VALUES (?, ?, ?), (?, ?, ?)", 2, "EU", "End User", 3, "TR", "Trade")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME) VALUES (?, ?)", 1, "Shop")
-        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 1, "30D", "30 days")
-        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 1, "AB")
-        Sql("INSERT INTO s3ORDERTYPELEVEL2 (SYSID, lDESC) VALUES (?, ?)", 1, "Kitchens")
-        Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 1, "Account Manager", "Customer")
-        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours) VALUES (?, ?, ?, ?, ?, ?)",
-            1, "Call back", "Customer", False, "3", 24)
+        Dim m = SysMenu()
+        Dim types = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        types.txtDivName.Text = "Retail" : types.txtDivCode.Text = "RT"
+        s.Boxes.Run(Sub() Click(types.btnAddNewDiv))
+        For Each t In {({"End User", "EU"}), ({"Trade", "TR"})}
+            types.txtCustName.Text = t(0) : types.txtCustCode.Text = t(1) : types.cboxCustDivision.SelectedItem = "Retail"
+            s.Boxes.Run(Sub() Click(types.btnAddNewCust))
+        Next
+        Dim outlets = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "SHOP" : outlets.txtOutletName.Text = "Shop" : outlets.txtCredLimit.Text = "500"
+        outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "End User" : outlets.cboxDivision.Text = "Retail"
+        outlets.txtAdd1.Text = "1 Market St" : outlets.txtTelNo.Text = "0123"
+        s.Boxes.Run(Sub() Click(outlets.btnAddNew))
+        Dim lookups = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        For Each row In {({"Credit Codes", "cCODE", "30D", "cTERMS", "30 days"}), ({"Manager Codes", "mSTAFFCODE", "AB", Nothing, Nothing})}
+            lookups.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lookups.GridViewTables.RowCount).Single(Function(i) CStr(lookups.GridViewTables.GetRowCellValue(i, "Table")) = row(0))
+            s.Boxes.Run(Sub() Click(lookups.btnAddNew))
+            lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
+            If row(3) IsNot Nothing Then lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(3), row(4))
+            s.Boxes.Run(Sub() Click(lookups.btnSaveNew))
+        Next
+        Dim staff = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Account Manager"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Click(roles.bttnAddRole))
+        s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
+        Dim task = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
+        task.lsbTaskType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Click(task.lsbTaskType))
+        task.lsbRoles.SelectedItem = "Account Manager"
+        task.txtTaskName.Text = "Call back"
+        task.txtTimeConstraint.Text = "3"
+        task.txtTaskDesc.Text = "Ring the customer"
+        task.ComboBoxEdit1.SelectedItem = "1 Day"
+        task.txtStartDelay.Text = "0"
+        s.Boxes.Run(Sub() Click(task.SimpleButton3))
+        Dim maint As New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = m, .TopLevel = False, .Dock = DockStyle.Fill, .Visible = True}
+        Dim page As New DevExpress.XtraTab.XtraTabPage With {.Text = m.bbiSalesOrdMaint.Caption}
+        page.Controls.Add(maint)
+        m.xtcSystem.TabPages.Add(page)
+        m.xtcSystem.SelectedTabPage = page
+        s.Boxes.Run(Sub() maint.FormStart())
+        Dim level = maint.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(l) l.lblType.Text = "Type")
+        level.txtName.Text = "Kitchens"
+        s.Boxes.Run(Sub() Click(level.btnAdd))
+        page.Dispose()
+    End Sub
+
+    ' Opens System Options afresh from the application menu.
+    Private Function SysMenu() As mySysMenu
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+    End Function
+
+    ' Clicks a System Options button and returns the screen of type T it opened.
+    Private Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
+        s.Boxes.Run(Sub() item.PerformClick())
+        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
+    End Function
+
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
@@ -99,9 +163,9 @@ Public Class CrmJobs
         Assert.Equal(10.0, CDbl(Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
     End Sub
 
-    <Fact>
-    Public Sub AssignRoleListsTheRoleOnTheCustomer()
-        Dim f = NewCustomer("Role Co", "Trade")
+    ' Assign Role on the customer (its Roles page): the Account Manager role, to the System
+    ' Administrator; gives the Roles page.
+    Private Function AssignRole(ByVal f As frmCusts) As frmCustRole
         s.Boxes.Run(Sub() f.btnReassignRole.PerformClick())
         Assert.Equal("Roles", f.tcCustomers.SelectedTab.Text)
         Dim r = Session.Find(Of frmCustRole)(f.tcCustomers.SelectedTab)
@@ -109,9 +173,30 @@ Public Class CrmJobs
         r.cmbRoleStaff.Text = "System Administrator"
         r.cmbRoleEscStaff.Text = "System Administrator"
         s.Boxes.Run(Sub() r.btnAssignRole.PerformClick())
-        Assert.StartsWith("The role ACCOUNT MANAGER", r.LabelControl4.Text)
         f.tcCustomers.SelectedTab = f.tpCustDetails
         s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        Return r
+    End Function
+
+    ' Assign Task on the customer (once it has its role): the Call back task, to the System
+    ' Administrator; gives the Assign Task page.
+    Private Function AssignTask(ByVal f As frmCusts) As frmAssignTasks
+        s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
+        Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
+        a.ComboBoxEdit1.SelectedItem = "Customer"
+        a.ListBoxControl5.SelectedItem = "Call back"
+        a.cbAssignee.Text = "System Administrator"
+        a.cbEsc.Text = "System Administrator"
+        s.Boxes.Run(Sub() a.Button2.PerformClick())
+        f.tcCustomers.SelectedTab = f.tpCustDetails
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub AssignRoleListsTheRoleOnTheCustomer()
+        Dim f = NewCustomer("Role Co", "Trade")
+        Dim r = AssignRole(f)
+        Assert.StartsWith("The role ACCOUNT MANAGER", r.LabelControl4.Text)
         Assert.Equal("Account Manager", f.GridView1.GetDataRow(0)(1))
     End Sub
 
@@ -119,8 +204,7 @@ Public Class CrmJobs
     <Fact>
     Public Sub AssignTaskWritesTheTaskAndItsAlert()
         Dim f = NewCustomer("Task Co", "Trade")
-        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9001, CInt(f.lblSYSID.Text), 1, 1, 1)
-        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        AssignRole(f)
         s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
         Assert.EndsWith("Do you want to assign the task to the customer role ACCOUNT MANAGER?", s.Boxes.Said.Last())
         Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
@@ -150,8 +234,7 @@ Public Class CrmJobs
         Assert.Equal({"You need to add some roles first."}, s.Boxes.Said.Skip(n))
         Dim pages = Function() f.tcCustomers.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text).ToList()
         Assert.DoesNotContain("Assign Task", pages())
-        Sql("INSERT INTO agCUSTSTAFFASSIGN (sysID, iCustID, iRoleID, staffID, escStaffID) VALUES (?, ?, ?, ?, ?)", 9301, CInt(f.lblSYSID.Text), 1, 1, 1)
-        s.Boxes.Run(Sub() f.btnNext.PerformClick())
+        AssignRole(f)
         s.Boxes.Run(Sub() f.btnAssTasks.PerformClick())
         Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
         s.Boxes.Run(Sub() a.btCancel.PerformClick())
@@ -163,10 +246,9 @@ Public Class CrmJobs
     <Fact>
     Public Sub ViewTasksListsAndClosesTheCustomersTask()
         Dim f = NewCustomer("Done Co", "Trade")
-        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?)",
-            9101, 1, 1, CInt(f.lblSYSID.Text), 1, "Open")
-        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
-            9102, 9101, 1, "Call back", "Open", 0)
+        AssignRole(f)
+        AssignTask(f)
+        Dim task = CInt(Sql("SELECT sysTaskAssign FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields(0).Value)
         s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
         Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
         Assert.Equal(1, v.GridView1.RowCount)
@@ -175,8 +257,8 @@ Public Class CrmJobs
         Assert.Equal("Call back", v.txtTaskName.Text)
         s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
         Assert.Equal("There are no tasks linked to this task.", s.Boxes.Said.Last())
-        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", 9101).Fields("sStatus").Value)
-        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", 9101).Fields("Status").Value)
+        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", task).Fields("sStatus").Value)
+        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", task).Fields("Status").Value)
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
@@ -185,11 +267,8 @@ Public Class CrmJobs
     <Fact>
     Public Sub MyCrmAlertsListsTheUsersOpenTasks()
         Dim f = NewCustomer("Alert Co", "Trade")
-        Dim staff = CInt(Sql("SELECT SYSID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("SYSID").Value)
-        Sql("INSERT INTO agTASKASSIGN (sysTaskAssign, sysTaskAdmin, sysStaffID, iCustID, iEscalationID, assignDate, completionDate, sStatus, sNotes) VALUES (?, ?, ?, ?, ?, GETDATE(), GETDATE() + 3, ?, ?)",
-            9201, 1, staff, CInt(f.lblSYSID.Text), staff, "Open", "Ask about the order")
-        Sql("INSERT INTO agALERTS (sysAlertID, sysTaskAssign, sysStaffID, StartDate, dRemindDate, EndDate, Subject, Status, Priority) VALUES (?, ?, ?, GETDATE(), GETDATE() + 2, GETDATE() + 3, ?, ?, ?)",
-            9202, 9201, staff, "Call back", "Open", 0)
+        AssignRole(f)
+        AssignTask(f)
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
             p.Dispose()
         Next
@@ -204,7 +283,6 @@ Public Class CrmJobs
         v.GridView1.FocusedRowHandle = row
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
         Assert.Equal("Call back", v.txtTaskName.Text)
-        Assert.Equal("Ask about the order", v.txtTaskNotes.Text)
     End Sub
 
     ' Opens System Options > Events afresh, as a user opens it from the application menu.

@@ -651,21 +651,27 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal(2, f.GridViewTableDetails.RowCount)
     End Sub
 
-    ' A job role for the tasks, as Staff/Users' Job Roles page enters it (once).
+    ' A job role for the tasks, entered on Staff/Users' Job Roles page (Add Role; once).
     Private Sub EnterJobRole()
-        If CInt(Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) = 0 Then
-            Sql("INSERT INTO agJOBROLES (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, ?)", 801, "Sales Lead", "Customer")
-        End If
+        If CInt(Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) > 0 Then Return
+        Dim m = SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Sales Lead"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(roles.bttnAddRole))
     End Sub
 
-    ' Task Admin adds a customer task for a role; a task without a name is refused.
-    <Fact>
-    Public Sub TaskAdminAddsATask()
+    ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
+    Private Function AddTask(ByVal name As String) As frmNewTask
         EnterJobRole()
         Dim m = SysMenu()
         s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
         Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
-        Dim n = s.Boxes.Said.Count
         f.lsbTaskType.SelectedItem = "Customer"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.lsbTaskType))
         f.lsbRoles.SelectedItem = "Sales Lead"
@@ -673,21 +679,28 @@ Public Class SystemOptionsCrmJobs
         f.txtTaskDesc.Text = "Post the brochure"
         f.ComboBoxEdit1.SelectedItem = "1 Day"
         f.txtStartDelay.Text = "0"
+        f.txtTaskName.Text = name
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
+        Return f
+    End Function
+
+    ' Task Admin adds a customer task for a role; a task without a name is refused.
+    <Fact>
+    Public Sub TaskAdminAddsATask()
+        Dim n = s.Boxes.Said.Count
+        Dim f = AddTask("")
+        Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
         f.txtTaskName.Text = "Send brochure"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
-        Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
         Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
-    ' Task Flow Chart draws a box for each customer task.
+    ' Task Flow Chart draws a box for each customer task (one added on Task Admin).
     <Fact>
     Public Sub TaskFlowChartShowsTheTasks()
-        EnterJobRole()
-        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours, iRoleID, iChildSuccess, iChildFailure) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            802, "Follow up", "Customer", False, "3", 24, 801, 0, 0)
+        AddTask("Follow up")
         Dim m = SysMenu()
         s.Boxes.Run(Sub() m.bbiCRMTaskFlowChart.PerformClick())
         Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
@@ -695,16 +708,6 @@ Public Class SystemOptionsCrmJobs
         Dim chart = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
         Assert.Equal("Flow Chart for CUSTOMER tasks.", chart.LabelControl1.Text)
         Assert.Contains("Name:FOLLOW UP" & vbLf & "Succ: NO TASK" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
-    End Sub
-
-    ' Events lists the events entered.
-    <Fact>
-    Public Sub EventsListsTheEvents()
-        Sql("INSERT INTO agEvents (sysEventID, sEventName) VALUES (?, ?)", 803, "New customer")
-        Dim m = SysMenu()
-        s.Boxes.Run(Sub() m.bbiCRMEvents.PerformClick())
-        Dim f = Session.Find(Of frmEvents)(m.xtcSystem.SelectedTabPage)
-        Assert.Equal("New customer", CStr(f.GridView1.GetRowCellValue(0, "Event Name")))
     End Sub
 End Class
 
