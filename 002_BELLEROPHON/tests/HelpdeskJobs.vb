@@ -389,34 +389,64 @@ Public Class HelpdeskJobs
         Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
     End Sub
 
+    ' The System Administrator may change the estimated completion dates: Change Est Date ticked
+    ' for them on the Help Desk's Maintenance page (department users), Save (once).
+    Private Sub AllowEstDates()
+        If CBool(Sql("SELECT COUNT(*) FROM agHELPDESKUSERS WHERE iUSERID = ? AND bCHGESTCOMPDATES = 'True'", s.Main.UserId).Fields(0).Value) Then Return
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tabpageDeptMaint)
+        maint.gvDeptUsers.SetRowCellValue(RowOf(maint.gvDeptUsers, "Name", "System Administrator"), "Change Est Date", True)
+        s.Boxes.Run(Sub() Click(maint.btnSaveUserChanges))
+    End Sub
+
+    ' Help Desk logs a staff job as HelpDeskLogsANewJob does (New, the boxes, Add), due in days;
+    ' gives its job number.
+    Private Function LogJob(ByVal desc As String, ByVal priority As String, ByVal assignee As String, ByVal days As Integer) As Integer
+        AllowEstDates()
+        Dim page = OpenFresh("Help Desk", "Help Desk")
+        Dim cs = Session.Find(Of frmCustServ)(page)
+        Dim jobs = Session.Find(Of frmCustServJobs)(page)
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.True(jobs.comboboxEstDate.Enabled)
+        jobs.radiogroupRequest.SelectedIndex = 0
+        jobs.comboboxRequest.SelectedItem = "System Administrator"
+        jobs.comboboxAssigned.SelectedItem = assignee
+        jobs.comboboxPriority.SelectedItem = priority
+        jobs.comboboxEstDate.DateTime = Today.AddDays(days)
+        jobs.txtJobDesc.Text = desc
+        s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+        Assert.Equal("New", cs.barbttnNew.Caption)
+        Return CInt(Sql("SELECT iJOBNO FROM agHELPDESKJOBS WHERE sDESC = ?", desc).Fields(0).Value)
+    End Function
+
     ' Help Desk's schedule shows the department's open jobs on their completion dates; the ribbon's
     ' SLA filter (Filter Jobs) narrows it to the urgent job, and Clear Filters shows both again.
     <Fact>
     Public Sub HelpDeskScheduleFollowsTheRibbonFilters()
+        Dim server = "Job " & LogJob("Server down", "URGENT", "System Administrator", 2) & ": Server down"
+        Dim mouse = "Job " & LogJob("New mouse", "LOW", "System Administrator", 2) & ": New mouse"
         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
-        ' two jobs as Help Desk's Add writes them
-        For Each j In {({"900201", "501", "URGENT", "Server down"}), ({"900202", "502", "LOW", "New mouse"})}
-            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
-                "SELECT ?, ?, 1, 1, GETDATE() + 2, SYSHELPDESKPRIORITY, GETDATE(), '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = 'OPEN'), GETDATE(), '10:00:00', 'Staff', 'False', ? FROM agHELPDESKPRIORITY WHERE sPRIORITY = ?",
-                j(0), j(1), j(0), cs.myDeptID, j(3), j(2))
-        Next
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(2))
         Dim sched = DirectCast(cs.tbMain.TabPages(2).Controls(0), frmCustServScheduler)
-        Dim shown = Function() sched.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject).Where(Function(t) t.StartsWith("Job 50")).OrderBy(Function(t) t).ToList()
-        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
-        Assert.Equal(Today.AddDays(2), sched.SchedulerStorage1.Appointments.Items.First(Function(a) a.Subject = "Job 501: Server down").Start)
+        Dim shown = Function() sched.SchedulerStorage1.Appointments.Items.Select(Function(a) a.Subject).Where(Function(t) t = server OrElse t = mouse).OrderBy(Function(t) t.Substring(t.IndexOf(":"))).ToList()
+        Assert.Equal({mouse, server}, shown())
+        Assert.Equal(Today.AddDays(2), sched.SchedulerStorage1.Appointments.Items.First(Function(a) a.Subject = server).Start)
         cs.comboBoxRibbonPriority.EditValue = "URGENT"
         s.Boxes.Run(Sub() cs.bttnFilterJobs.PerformClick())
-        Assert.Equal({"Job 501: Server down"}, shown())
+        Assert.Equal({server}, shown())
         s.Boxes.Run(Sub() cs.bttnClearFilters.PerformClick())
-        Assert.Equal({"Job 501: Server down", "Job 502: New mouse"}, shown())
+        Assert.Equal({mouse, server}, shown())
     End Sub
 
     ' Help Desk's Management page counts each user's jobs for the period: here two more of Bob's,
-    ' one still open and past its date, one completed today on time.
+    ' logged on Help Desk, one still open and past its date, one completed today on time (Update,
+    ' COMPLETED, Save Changes).
     <Fact>
     Public Sub HelpDeskManagementCountsEachUsersJobs()
-        Dim bob = SecondUser()
+        SecondUser()
         Dim cols = {"Total Open Jobs", "New Jobs This Period", "Total Open Overdue Jobs", "Closed Jobs This Period", "Closed Late This Period"}
         Dim counts = Function()
                          Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
@@ -428,15 +458,16 @@ Public Class HelpdeskJobs
                          Return cols.Select(Function(c) CInt(m.GridView1.GetRowCellValue(row, c))).ToList()
                      End Function
         Dim before = counts()
-        Dim dept = CStr(Sql("SELECT iDEPTID FROM agHELPDESKUSERS WHERE iSTAFFSYSID = ?", bob).Fields(0).Value)
-        Dim day = Function(d As Integer) Today.AddDays(d).ToString("MM/dd/yyyy")
-        For Each j In {({"900303", "601", "OPEN", day(-1)}), ({"900304", "602", "COMPLETED", day(5)})}
-            Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO, iREQUESTFROM, dESTCOMPDATE, iPRIORITY, dDATE, dTIME, iJOBINFOID, iDEPTID, sLOGGEDBY, sNOTES, iSTATUS, dLASTDATE, dLASTTIME, sREQTYPE, bREMIND, sDESC) " &
-                "VALUES (?, ?, ?, 1, ?, 3, ?, '10:00:00', ?, ?, 'System Administrator', '', (SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS = ?), ?, '10:00:00', 'Staff', 'False', 'Bob''s job')",
-                j(0), j(1), bob, j(3), day(0), j(0), dept, j(2), day(0))
-        Next
-        ' (as Help Desk's Save Changes sets the close date of a completed job)
-        Sql("UPDATE agHELPDESKJOBS SET DCLOSEDATE = ? WHERE SYSHELPDESKJOBS = ?", day(0), 900304)
+        LogJob("Bob's late job", "LOW", "Bob Brown", -1)
+        LogJob("Bob's done job", "LOW", "Bob Brown", 5)
+        Dim page = OpenFresh("Help Desk", "Help Desk")
+        Dim cs2 = Session.Find(Of frmCustServ)(page)
+        Dim jobs = Session.Find(Of frmCustServJobs)(page)
+        s.Boxes.Run(Sub() cs2.tbMain.SelectedTabPage = cs2.tbMain.TabPages(1))
+        jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Bob's done job")
+        s.Boxes.Run(Sub() cs2.barbttnUpdate.PerformClick())
+        jobs.comboboxStatus.SelectedItem = "COMPLETED"
+        s.Boxes.Run(Sub() cs2.barbttnNew.PerformClick())
         Dim after = counts()
         Assert.Equal({1, 2, 1, 1, 0}, Enumerable.Range(0, cols.Length).Select(Function(i) after(i) - before(i)))
     End Sub
