@@ -295,9 +295,15 @@ Public Class SystemOptionsJobs
     <Fact>
     Public Sub UsersSuggestsAUserNameForAStaffMember()
         Dim m = SysMenu()
-        ' (a staff member as Staff/Users' Save New writes one: no user yet)
-        Sql("INSERT INTO s3STAFF (SYSID, STAFFID, FORENAME, SURNAME, ROLE, DIVISION, DEPARTMENT, USERID, EMAIL, CANSELL, RETAILOUTLET, ENABLED, CUSTSERV, SALESMANAGER) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            930001, "930002", "Sam", "Brown", "", "Retail", 1, 0, "", "False", 0, "True", "False", "False")
+        EnterDivisionAndCustomerType(m)
+        ' (a staff member saved on Staff/Users, Save New: no user yet)
+        Dim staff = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(staff.btnClear))
+        staff.txtForename.Text = "Sam"
+        staff.txtSurname.Text = "Brown"
+        staff.cboxDivision.SelectedItem = "Retail"
+        staff.cboxDept.SelectedItem = "Administration"
+        s.Boxes.Run(Sub() SystemOptionsJobs.Click(staff.btnSaveNewStaff))
         Dim f = Screen(Of frmUserNew)(m, m.bbiUsers)
         f.lviewStaff.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "Brown").Selected = True
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnNew))
