@@ -118,7 +118,7 @@ Partial Public Class frmBellerophon
     Public bRouteNew As Boolean = False
     Public bRoutetypes As Boolean = False
     Public bDispTypes As Boolean = False
-    Dim bCustomerNew As Boolean = False
+    Friend bCustomerNew As Boolean = False
     Public bQualityControl As Boolean = False
     Public bStockBookInOut As Boolean = False
     Public bStockCustTypeBlock As Boolean = False

@@ -33,4 +33,12 @@ Public Class frmCusts
             Return tcCustomers
         End Get
     End Property
+
+    ''' <summary>
+    ''' Sets back the main window's flag when the screen is closed, so that its Customers link opens
+    ''' it again.
+    ''' </summary>
+    Private Sub frmCusts_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If mymum IsNot Nothing Then mymum.bCustomerNew = False
+    End Sub
 End Class

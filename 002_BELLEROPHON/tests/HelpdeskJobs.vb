@@ -271,15 +271,44 @@ Public Class HelpdeskJobs
         Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
     End Sub
 
-    ' A customer as Customers' own Save New writes it: every text box saved, blank ones as ''.
-    Private Sub AddCustomer(ByVal sysId As Integer, ByVal no As Integer, ByVal name As String, ByVal address As String)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            sysId, no, name, "", s.Main.UserId, s.Main.UserId, "01/02/2024 10:00", "01/02/2024 10:00")
-        Dim cols = {"ADDRESS1", "POSTCODE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE",
-                    "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME", "INVOICE", "DELIVERY", "HEADOFFICE"}
-        Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-            {CObj(sysId + 1), sysId, address, "AB1 2CD"}.Concat(cols.Skip(2).Select(Function(c) CObj(""))).ToArray())
-    End Sub
+    ' A customer saved on Help Desk > Customers as a user saves one (New, every box, the first item
+    ' of each list, Save New, Yes), with what its lists need entered once on System Options: a sales
+    ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance). Gives its number.
+    Private Function NewCustomer(ByVal name As String, ByVal address As String) As Integer
+        If CInt(Sql("SELECT COUNT(*) FROM s3SALESOUTLETS").Fields(0).Value) = 0 Then
+            Dim m = SysMenu()
+            s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+            Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+            outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "DESK" : outlets.txtOutletName.Text = "Service Desk" : outlets.txtCredLimit.Text = "500"
+            outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
+            outlets.txtAdd1.Text = "1 Market St" : outlets.txtTelNo.Text = "0123"
+            s.Boxes.Run(Sub() Click(outlets.btnAddNew))
+            s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
+            Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
+            For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+                lookups.GridViewTables.FocusedRowHandle = RowOf(lookups.GridViewTables, "Table", row(0))
+                s.Boxes.Run(Sub() Click(lookups.btnAddNew))
+                lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
+                s.Boxes.Run(Sub() Click(lookups.btnSaveNew))
+            Next
+        End If
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Customers").ToList()
+            p.Dispose()
+        Next
+        Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = address : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = 0
+        Next
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.btnSave.PerformClick())
+        Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))
+        Return CInt(f.txtCustNo.Text)
+    End Function
 
     ' The row of a Help Desk job in the jobs grid, by its description.
     Private Shared Function JobRow(ByVal jobs As frmCustServJobs, ByVal desc As String) As Integer
@@ -338,14 +367,14 @@ Public Class HelpdeskJobs
     <Fact>
     Public Sub HelpDeskAssignsMovesOnAndClosesACustomersJob()
         Dim bob = SecondUser()
+        Dim bolt = NewCustomer("Bolt Ltd", "2 Mill Rd")
         Dim page = OpenFresh("Help Desk", "Help Desk")
         Dim cs = Session.Find(Of frmCustServ)(page)
         Dim jobs = Session.Find(Of frmCustServJobs)(page)
-        AddCustomer(900101, 77, "Bolt Ltd", "2 Mill Rd")
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         jobs.radiogroupRequest.SelectedIndex = 1
-        jobs.lookupNo.EditValue = 77
+        jobs.lookupNo.EditValue = bolt
         Assert.Equal("Bolt Ltd", jobs.lookupName.Text)
         jobs.comboboxPriority.SelectedItem = "MEDIUM"
         jobs.txtJobDesc.Text = "Boiler leaking"
@@ -358,7 +387,7 @@ Public Class HelpdeskJobs
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
         Dim saved = Function(column As String) Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
-        Assert.Equal({"Customer", "77"}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
+        Assert.Equal({"Customer", CStr(bolt)}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
 
         ' later, from Help Desk opened again: assign it to Bob and mark it being actioned
         page = OpenFresh("Help Desk", "Help Desk")
@@ -485,15 +514,19 @@ Public Class HelpdeskJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
     End Sub
 
-    ' Customers shows the first customer with its address and the number of customers.
+    ' Customers, opened again once its tab is closed (here after a customer is saved on it), shows the
+    ' first customer (the lowest number) with its address, and the number of customers.
     <Fact>
     Public Sub CustomersShowsTheFirstCustomer()
-        AddCustomer(900004, 1, "Acme Ltd", "1 High St")
+        NewCustomer("Acme Ltd", "1 High St")
+        Dim first = Sql("SELECT c.NAME, a.ADDRESS1 FROM s3CUSTOMER c JOIN s3CUSTOMERADDRESSES a ON a.CUSTOMERID = c.SYSID WHERE c.CUSTOMERNO = (SELECT MIN(CUSTOMERNO) FROM s3CUSTOMER)")
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Customers").ToList()
+            p.Dispose()
+        Next
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Acme Ltd", f.txtCustName.Text)
-        Assert.Equal("1 High St", f.txtAdd1.Text)
+        Assert.Equal({CStr(first.Fields(0).Value), CStr(first.Fields(1).Value)}, {f.txtCustName.Text, f.txtAdd1.Text})
         Assert.Equal("Customer Records (" & CStr(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
     End Sub
 
