@@ -53,13 +53,13 @@ Public MustInherit Class AnalysisHrItSteps
         m.Invoke(target, {e})
     End Sub
 
-    ' Departments, customers, outlets and orders a test adds are taken out again when it ends: the
-    ' other jobs' screens of the same session list every department and count every customer.
+    ' Customers, outlets and orders a test adds are taken out again when it ends: the other jobs'
+    ' screens of the same session count every customer.
     Private ReadOnly added As New List(Of String())
 
+    ' A department of staff (once a session): no screen enters one.
     Protected Sub AddDepartment(ByVal id As Integer, ByVal name As String)
-        Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
-        added.Add({"s3STAFFDEPARTMENTS", id.ToString()})
+        If Sql("SELECT SYSID FROM s3STAFFDEPARTMENTS WHERE DEPARTMENT = ?", name).EOF Then Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
     End Sub
 
     Protected Sub AddCustomer(ByVal id As Integer, ByVal no As Integer, ByVal name As String)
@@ -78,13 +78,51 @@ Public MustInherit Class AnalysisHrItSteps
         Next
     End Sub
 
-    ' A member of staff as Staff/Users saves one, in a department and the division shipped with the
-    ' first user, with a user of the same id (of the customer type shipped with it) when asked (the
-    ' jobs alert the user a job is given to), else user 0 as that screen writes.
-    Protected Sub AddStaff(ByVal id As Integer, ByVal forename As String, ByVal surname As String, ByVal department As Integer, ByVal custServ As Boolean, Optional ByVal user As Boolean = False)
-        If user Then Sql("INSERT INTO s3USER (SYSID, USERNAME, PASSWORD, ENABLED, ACCESSLEVEL, DEFAULTSCREEN, CUSTTYPE) VALUES (?, ?, ?, ?, ?, ?, ?)", id, forename.ToUpper(), "", "True", 1, 1, 1)
-        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, ROLE, DIVISION, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, SALESMANAGER, RETAILOUTLET, EMAIL) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            id, If(user, id, 0), forename.ToUpper(), forename, surname, "", "System", department, "True", "False", custServ.ToString(), "False", 0, "")
+    Protected Shared Sub Click(ByVal c As Control)
+        Invoke(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ' A member of staff as System Options > Staff/Users enters one (once a session: later calls find
+    ' them): Clear, the names, the shipped System division and a department, Save New, then the
+    ' Customer Services User option ticked when asked, and a user of their own when asked (Create
+    ' User, Save User: the jobs alert the user a job is given to). Gives their staff SYSID.
+    Protected Function EnterStaff(ByVal forename As String, ByVal surname As String, ByVal department As String, ByVal custServ As Boolean, Optional ByVal user As Boolean = False) As Integer
+        Dim found = Function() Sql("SELECT SYSID FROM s3STAFF WHERE FORENAME = ? AND SURNAME = ?", forename, surname)
+        If found().EOF Then
+            Dim f = SystemOption(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+            s.Boxes.Run(Sub() Click(f.btnClear))
+            f.txtForename.Text = forename
+            f.txtSurname.Text = surname
+            f.cboxDivision.SelectedItem = "System"
+            f.cboxDept.SelectedItem = department
+            Assert.Equal({"Are you sure you want to save the new staff member?"}, s.Saying(Sub() Click(f.btnSaveNewStaff)))
+            Assert.Equal(surname, CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Surname")))
+            If custServ Then Assert.Empty(s.Saying(Sub() f.clboxOpts.SetItemChecked(2, True)))
+            If user Then
+                s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
+                f.txtPassword.Text = "pass"
+                f.cboxAccess.SelectedItem = "1"
+                f.cboxCustType.SelectedItem = "System"
+                ' (the server login it then adds is SQL Server's CREATE LOGIN: see the System Options tests)
+                Assert.Equal("The New User details have been Saved.", s.Saying(Sub() Click(f.btnSaveUser)).Last())
+            End If
+        End If
+        Return CInt(found().Fields(0).Value)
+    End Function
+
+    ' A division, and a customer type of it when named, as System Options > Divisions/Customer Types
+    ' enters them (once a session).
+    Protected Sub EnterDivision(ByVal name As String, ByVal code As String, Optional ByVal custType As String = Nothing, Optional ByVal custCode As String = Nothing)
+        If Not Sql("SELECT SYSID FROM s3STAFFDIVISIONS WHERE DIVISION = ?", name).EOF Then Return
+        Dim d = SystemOption(Of frmCustTypes)(Function(m) m.bbiDivisions)
+        d.txtDivName.Text = name
+        d.txtDivCode.Text = code
+        Assert.Empty(s.Saying(Sub() Click(d.btnAddNewDiv)))
+        If custType Is Nothing Then Return
+        d.txtCustName.Text = custType
+        d.txtCustCode.Text = custCode
+        d.cboxCustDivision.SelectedItem = name
+        Assert.Empty(s.Saying(Sub() Click(d.btnAddNewCust)))
     End Sub
 
     ' Opens System Options afresh from the application menu and clicks one of its items; gives the
@@ -99,12 +137,78 @@ Public MustInherit Class AnalysisHrItSteps
         Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
     End Function
 
-    ' A Customer Services call as the Log saves it.
-    Protected Sub AddCall(ByVal id As Integer, ByVal givenTo As Integer, ByVal status As String, ByVal estDate As Date)
-        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY) " &
-            "VALUES (?, ?, ?, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, ?, ?, 1)",
-            id, id, Today.ToString("MM/dd/yyyy"), status, estDate.ToString("MM/dd/yyyy"), givenTo, estDate.ToString("MM/dd/yyyy"))
+    ' The communication and request types a call is logged with, as Log Maintenance adds them
+    ' (once a session).
+    Protected Sub EnterLogTypes()
+        If Not Sql("SELECT SYSID FROM s3CUSTSERVICEREQTYPE WHERE cREQCODE = ?", "FLT").EOF Then Return
+        Dim f = Session.Find(Of frmCustServMaint)(OpenFresh("Customer Services", "Log Maintenance", "Customer Services Log Maintenance"))
+        For Each t In {"Telephone", "Letter"}
+            f.txtAddComType.Text = t
+            Assert.Equal({"Add the New Communication Type?", "The New Communication Type was Added."}, s.Saying(Sub() f.btnAddComType.PerformClick()))
+        Next
+        f.txtReqCode.Text = "FLT"
+        f.txtAddReqType.Text = "Fault"
+        Assert.Equal({"Add the New Request Type?", "The New Request Type Was Added."}, s.Saying(Sub() f.btnAddReqType.PerformClick()))
     End Sub
+
+    ' A call logged on the Customer Services Log: Start New, the customer's number, the boxes, the
+    ' estimated completion date and the status, Save. Gives its job number.
+    Protected Function LogCall(ByVal custNo As Integer, ByVal priority As String, ByVal givenTo As String, ByVal status As String, ByVal estDate As Date) As Integer
+        EnterLogTypes()
+        Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        Dim jobNo = CInt(f.txtJobNo.Text)
+        f.txtCustNo.Text = custNo.ToString()
+        f.cboxComType.Text = "Telephone"
+        f.cboxReqType.Text = "Fault"
+        f.cboxPriority.Text = priority
+        f.cboxGivenTo.Text = givenTo
+        f.dtpEstCompDate.Value = estDate
+        f.cboxStatus.Text = status
+        Assert.Equal("The Job has been Saved.", s.Saying(Sub() f.btnSave.PerformClick()).First())
+        Return jobNo
+    End Function
+
+    ' The system types, affected system and task a HelpDesk job is logged with, as HelpDesk
+    ' Maintenance adds them (once a session).
+    Protected Sub EnterHelpDeskLists()
+        If Not Sql("SELECT SYSID FROM s3ITHELPDESKTASKS WHERE hTASKS = ?", "REBOOT").EOF Then Return
+        Dim f = Session.Find(Of frmITMaint)(OpenFresh("I.T.", "HelpDesk Maintenance", "I.T. HelpDesk Maintenance"))
+        For Each t In {"PC", "SERVER"}
+            f.txtAddSystemType.Text = t
+            Assert.Equal({"The New System Type Was Added."}, s.Saying(Sub() f.btnAddSystemType.PerformClick()))
+        Next
+        f.txtAddAffectedSystem.Text = "ACCOUNTS"
+        Assert.Equal({"The New Affected System Was Added."}, s.Saying(Sub() f.btnAddAffectedSystem.PerformClick()))
+        f.txtAddTask.Text = "REBOOT"
+        Assert.Equal({"The New Task Was Added."}, s.Saying(Sub() f.btnAddTask.PerformClick()))
+    End Sub
+
+    ' Picks an entry of one of HelpDesk's lists, as a user does: the list dropped down, then the entry.
+    Protected Sub Pick(ByVal c As ComboBox, ByVal text As String)
+        s.Boxes.Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() c.SelectedIndex = c.Items.IndexOf(text))
+    End Sub
+
+    ' A job logged on I.T. HelpDesk: New, each box picked from its list, the task ticked, the
+    ' estimated completion date, then Save (or Save & Close, which saves it completed). Gives what
+    ' the save said.
+    Protected Function LogJob(ByVal requestFrom As String, ByVal priority As String, ByVal givenTo As String, ByVal estDate As Date, ByVal notes As String, Optional ByVal completed As Boolean = False) As List(Of String)
+        EnterHelpDeskLists()
+        Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        Pick(f.cboxRequestFrom, requestFrom)
+        Pick(f.cboxSystemType, "PC")
+        Pick(f.cboxAffectedSystem, "ACCOUNTS")
+        Pick(f.cboxJobType, "FAULT")
+        Pick(f.cboxPriority, priority)
+        Pick(f.cboxGivenTo, givenTo)
+        f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REBOOT"), True)
+        f.dtpEstCompDate.Value = estDate
+        f.txtNotes.Text = notes
+        Dim save = If(completed, f.btnSaveClose, f.btnSave)
+        Return s.Saying(Sub() save.PerformClick())
+    End Function
 
     ' Twelve monthly periods of this year and of last year, as the period set-up writes them into
     ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it).
@@ -131,20 +235,14 @@ Public Class AnalysisHrItJobs
     End Sub
 
     ' Log Maintenance adds the communication and request types a call is logged with; a second
-    ' of the same name is refused, and so is a blank one.
+    ' of the same name is refused.
     <Fact>
     Public Sub LogMaintenanceAddsTypes()
+        EnterLogTypes()
         Dim f = Session.Find(Of frmCustServMaint)(OpenFresh("Customer Services", "Log Maintenance", "Customer Services Log Maintenance"))
-        For Each t In {"Telephone", "Letter"}
-            f.txtAddComType.Text = t
-            Assert.Equal({"Add the New Communication Type?", "The New Communication Type was Added."}, s.Saying(Sub() f.btnAddComType.PerformClick()))
-        Next
         Assert.Equal({"Letter", "Telephone"}, f.lboxCom.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
         f.txtAddComType.Text = "Letter"
         Assert.Equal({"The Communication Type Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddComType.PerformClick()))
-        f.txtReqCode.Text = "FLT"
-        f.txtAddReqType.Text = "Fault"
-        Assert.Equal({"Add the New Request Type?", "The New Request Type Was Added."}, s.Saying(Sub() f.btnAddReqType.PerformClick()))
         f.txtReqCode.Text = "FLT"
         f.txtAddReqType.Text = "Other fault"
         Assert.Equal({"The Request Type Code/Description Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddReqType.PerformClick()))
@@ -156,17 +254,10 @@ Public Class AnalysisHrItJobs
     ' a second of the same name is refused.
     <Fact>
     Public Sub HelpDeskMaintenanceAddsLists()
+        EnterHelpDeskLists()
         Dim f = Session.Find(Of frmITMaint)(OpenFresh("I.T.", "HelpDesk Maintenance", "I.T. HelpDesk Maintenance"))
-        For Each t In {"PC", "SERVER"}
-            f.txtAddSystemType.Text = t
-            Assert.Equal({"The New System Type Was Added."}, s.Saying(Sub() f.btnAddSystemType.PerformClick()))
-        Next
         f.txtAddSystemType.Text = "PC"
         Assert.Equal({"The System Type Already Exists. Please Check and Re-Enter."}, s.Saying(Sub() f.btnAddSystemType.PerformClick()))
-        f.txtAddAffectedSystem.Text = "ACCOUNTS"
-        Assert.Equal({"The New Affected System Was Added."}, s.Saying(Sub() f.btnAddAffectedSystem.PerformClick()))
-        f.txtAddTask.Text = "REBOOT"
-        Assert.Equal({"The New Task Was Added."}, s.Saying(Sub() f.btnAddTask.PerformClick()))
         Dim items = Function(l As ListBox) l.Items.Cast(Of Object)().Select(Function(o) CStr(o).Trim()).ToList()
         Dim types = items(f.lboxSystemType)
         Assert.Equal(1, types.Where(Function(i) i = "PC").Count())
@@ -179,24 +270,23 @@ Public Class AnalysisHrItJobs
     ' entered and the job is listed; a call with no customer is refused.
     <Fact>
     Public Sub LogLogsACall()
-        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921001, "Telephone")
-        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921002, "BRK", "Breakage")
+        EnterLogTypes()
         AddCustomer(921003, 501, "Bloggs Kitchens")
-        AddStaff(921004, "Carol", "Service", 1, True, True)
+        Dim carol = EnterStaff("Carol", "Service", "Administration", True, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         Assert.Equal({"Start a New Job?"}, s.Saying(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
         Dim jobNo = f.txtJobNo.Text
         Assert.Equal({"You must choose a Customer for the Job."}, s.Saying(Sub() f.btnSave.PerformClick()))
         f.txtCustNo.Text = "501"
         f.cboxComType.Text = "Telephone"
-        f.cboxReqType.Text = "Breakage"
+        f.cboxReqType.Text = "Fault"
         f.cboxPriority.Text = "HIGH"
         f.cboxGivenTo.Text = "Carol Service"
         f.txtNotes.Text = "Door hinge broken"
         Dim said = s.Saying(Sub() f.btnSave.PerformClick())
         Assert.Equal("The Job has been Saved.", said.First())
         Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
-        Assert.Equal({"Bloggs Kitchens", "Telephone", "Breakage", "HIGH", "OPEN", "Door hinge broken", "921004"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal({"Bloggs Kitchens", "Telephone", "Fault", "HIGH", "OPEN", "Door hinge broken", carol.ToString()}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
     End Sub
 
@@ -205,22 +295,21 @@ Public Class AnalysisHrItJobs
     ' (and then that it was sent: its own words).
     <Fact>
     Public Sub LogGivesACallToStaffWithNoLogin()
-        Sql("INSERT INTO s3CUSTSERVICECOMTYPE (SYSID, cCOMTYPE) VALUES (?, ?)", 921011, "E-mail")
-        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921012, "RTN", "Return")
+        EnterLogTypes()
         AddCustomer(921013, 502, "Smith Joinery")
-        AddStaff(921014, "Nora", "Nologin", 1, True)
+        Dim nora = EnterStaff("Nora", "Nologin", "Administration", True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
         Dim jobNo = CInt(f.txtJobNo.Text)
         f.txtCustNo.Text = "502"
-        f.cboxComType.Text = "E-mail"
-        f.cboxReqType.Text = "Return"
+        f.cboxComType.Text = "Letter"
+        f.cboxReqType.Text = "Fault"
         f.cboxPriority.Text = "LOW"
         f.cboxGivenTo.Text = "Nora Nologin"
         f.txtNotes.Text = "Wrong colour"
         Assert.Equal({"The Job has been Saved.", "Could not send Assignment Email as the person the job has been Assigned to has no Email Address setup.", "The Assignment Email was sent."},
                      s.Saying(Sub() f.btnSave.PerformClick()))
-        Assert.Equal("921014", CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
+        Assert.Equal(nora.ToString(), CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
     End Sub
 
     ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
@@ -228,30 +317,17 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub ITHelpDeskLogsAJob()
         AddDepartment(920001, "I.T.")
-        AddStaff(920002, "Ian", "Tech", 920001, False, True)
-        Sql("INSERT INTO s3ITHELPDESKSYSTEMTYPE (SYSID, hSYSTEMTYPE) VALUES (?, ?)", 920003, "LAPTOP")
-        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 920004, "PAYROLL")
-        Sql("INSERT INTO s3ITHELPDESKTASKS (SYSID, hTASKS) VALUES (?, ?)", 920005, "REINSTALL")
+        Dim ian = EnterStaff("Ian", "Tech", "I.T.", False)
+        EnterHelpDeskLists()
         Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
         s.Boxes.Run(Sub() f.btnNew.PerformClick())
         Assert.Equal({"There is a blank box on the form. Please check and re-enter"}, s.Saying(Sub() f.btnSave.PerformClick()))
-        Dim pick = Sub(c As ComboBox, text As String)
-                       s.Boxes.Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
-                       s.Boxes.Run(Sub() c.SelectedIndex = c.Items.IndexOf(text))
-                   End Sub
-        pick(f.cboxRequestFrom, "IAN TECH")
-        pick(f.cboxSystemType, "LAPTOP")
-        pick(f.cboxAffectedSystem, "PAYROLL")
-        pick(f.cboxJobType, "FAULT")
-        pick(f.cboxPriority, "HIGH")
-        pick(f.cboxGivenTo, "IAN TECH")
-        f.lboxTasks.SetItemChecked(f.lboxTasks.Items.IndexOf("REINSTALL"), True)
-        f.txtNotes.Text = "Will not boot"
-        Dim said = s.Saying(Sub() f.btnSave.PerformClick())
-        Dim rs = Sql("SELECT h.SYSID, t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID")
+        Dim said = LogJob("IAN TECH", "HIGH", "IAN TECH", Today, "Will not boot")
         Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
-        Assert.Equal("Job No " & CStr(rs.Fields(0).Value) & " was Saved.", said(1))
-        Assert.Equal({"LAPTOP", "PAYROLL", "FAULT", "HIGH", "OPEN", "Will not boot", "920002", "REINSTALL"}, Enumerable.Range(1, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Dim jobNo = said(1).Split(" "c)(2)
+        Assert.Equal("Job No " & jobNo & " was Saved.", said(1))
+        Dim rs = Sql("SELECT t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID WHERE h.SYSID = ?", CInt(jobNo))
+        Assert.Equal({"PC", "ACCOUNTS", "FAULT", "HIGH", "OPEN", "Will not boot", ian.ToString(), "REBOOT"}, Enumerable.Range(0, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
     ' HelpDesk's "..." beside the priority rates a job: the five answers give its importance,
@@ -285,10 +361,11 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub LogManagementCountsEachPersonsCalls()
         AddDepartment(930001, "SALES OFFICE")
-        AddStaff(930002, "Sally", "Office", 930001, True, True)
+        AddCustomer(930003, 504, "Office Interiors")
+        EnterStaff("Sally", "Office", "SALES OFFICE", True)
         Dim due = New Date(Today.Year, Today.Month, 1)
-        AddCall(930003, 930002, "OPEN", due)
-        AddCall(930004, 930002, "COMPLETED", due)
+        LogCall(504, "HIGH", "Sally Office", "OPEN", due)
+        LogCall(504, "HIGH", "Sally Office", "COMPLETED", due)
         Dim f = Session.Find(Of frmCustServManage)(OpenFresh("Customer Services", "Log Management", "Customer Services Log Management"))
         Assert.Empty(s.Saying(Sub() f.btnThisMonth.PerformClick()))
         Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "SALLY OFFICE")
@@ -299,13 +376,11 @@ Public Class AnalysisHrItJobs
     ' completed.
     <Fact>
     Public Sub HelpDeskManagementCountsEachPersonsJobs()
-        AddDepartment(940001, "I.T.")
-        AddStaff(940002, "Tina", "Support", 940001, False, True)
-        Dim due = New Date(Today.Year, Today.Month, 1).ToString("MM/dd/yyyy")
-        For Each j In {({"940003", "OPEN"}), ({"940004", "COMPLETED"})}
-            Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
-                "VALUES (?, '09:00', ?, 1, 1, ?, 1, 1, 940002, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = ?), 1, 1, ?, '09:00')", j(0), due, due, j(1), due)
-        Next
+        AddDepartment(920001, "I.T.")
+        EnterStaff("Tina", "Support", "I.T.", False)
+        Dim due = New Date(Today.Year, Today.Month, 1)
+        LogJob("TINA SUPPORT", "HIGH", "TINA SUPPORT", due, "Printer offline")
+        LogJob("TINA SUPPORT", "HIGH", "TINA SUPPORT", due, "Mouse broken", True)
         Dim f = Session.Find(Of frmITmanage)(OpenFresh("I.T.", "HelpDesk Management", "I.T. HelpDesk Management"))
         Assert.Empty(s.Saying(Sub() f.btnThisMonth.PerformClick()))
         Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "TINA SUPPORT")
@@ -316,16 +391,14 @@ Public Class AnalysisHrItJobs
     ' system and the priority.
     <Fact>
     Public Sub HelpDeskSchedulerShowsTodaysJobs()
-        Sql("INSERT INTO s3ITHELPDESKSYSTEM (SYSID, hSYSTEM) VALUES (?, ?)", 922001, "STOCK")
-        Dim due = Today.ToString("MM/dd/yyyy")
-        ' as HelpDesk saves a job: the priority's id in hPRIORITY and hDAYSTOCOMP
-        Sql("INSERT INTO s3ITHELPDESK (SYSID, hTIME, hDATE, hREQUESTFROM, hAFFECTEDSYSTEM, hJOBTYPE, hESTJOBTIME, hDAYSTOCOMP, hPRIORITY, hGIVENTO, hSTATUS, hLOGGEDBY, hLASTUPDATEBY, hLASTDATE, hLASTTIME) " &
-            "VALUES (?, '09:00', ?, 1, 922001, 1, ?, 2, 2, 1, (SELECT SYSID FROM s3ITHELPDESKSTATUS WHERE hSTATUS = 'OPEN'), 1, 1, ?, '09:00')", 922002, due, due, due)
+        AddDepartment(920001, "I.T.")
+        EnterStaff("Ian", "Tech", "I.T.", False)
+        Dim jobNo = LogJob("SYSTEM ADMINISTRATOR", "LOW", "IAN TECH", Today, "Stock screen slow")(1).Split(" "c)(2)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = OpenFresh("I.T.", "HelpDesk Scheduler", "I.T. HelpDesk Scheduler")))
         Dim f = Session.Find(Of frmITSched)(page)
-        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "922002")
-        Assert.Equal({"SYSTEM ADMINISTRATOR", "STOCK", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = jobNo)
+        Assert.Equal({"SYSTEM ADMINISTRATOR", "ACCOUNTS", "LOW"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
         Assert.StartsWith(Today.ToString("ddd, dd MMM yyyy") & " has ", f.lblJobStats.Text)
     End Sub
 
@@ -333,19 +406,15 @@ Public Class AnalysisHrItJobs
     ' customer, the request type and the priority.
     <Fact>
     Public Sub LogSchedulerShowsTheDaysCalls()
-        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 921021, "INS", "Installation")
         AddCustomer(921022, 503, "Green Homes")
-        Dim due = Today.ToString("MM/dd/yyyy")
-        ' as the Log saves a call: the priority's id in cPRIORITY and cDAYSTOCOMP
-        For Each j In {({"921023", "OPEN"}), ({"921024", "COMPLETED"})}
-            Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cDATETIME, cREQUESTFROM, cREQTYPE, cSTATUS, cLOGGEDBY, cLASTUPDBY, cLASTUPDDATE, cGIVENTO, cESTJOBDATE, cPRIORITY, cDAYSTOCOMP) " &
-                "VALUES (?, ?, ?, 921022, 921021, (SELECT SYSID FROM s3CUSTSERVICESTATUS WHERE cSTATUS = ?), 1, 1, ?, 1, ?, 1, 1)", j(0), j(0), due, j(1), due, due)
-        Next
+        EnterStaff("Carol", "Service", "Administration", True, True)
+        Dim open = LogCall(503, "HIGH", "Carol Service", "OPEN", Today)
+        LogCall(503, "HIGH", "Carol Service", "COMPLETED", Today)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
         Dim f = Session.Find(Of frmCustServSched)(page)
-        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text.Trim() = "921023")
-        Assert.Equal({"Green Homes", "Installation", "HIGH"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
+        Dim job = f.lviewJobs.Items.Cast(Of ListViewItem)().Single(Function(r) CInt(r.Text) = open)
+        Assert.Equal({"Green Homes", "Fault", "HIGH"}, {job.SubItems(1).Text, job.SubItems(2).Text, job.SubItems(3).Text})
         Assert.Equal(Today.ToString("ddd, dd MMM yyyy") & " has 1 job(s)", f.lblJobStats.Text)
     End Sub
 
@@ -376,8 +445,8 @@ Public Class AnalysisHrItJobs
     ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
     <Fact>
     Public Sub AnalysisRelationshipsListsTheDivisions()
-        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960001, "R", "RETAIL")
-        Sql("INSERT INTO s3STAFFDIVISIONS (SYSID, CODE, DIVISION) VALUES (?, ?, ?)", 960002, "C", "COMMERCIAL")
+        EnterDivision("RETAIL", "R")
+        EnterDivision("COMMERCIAL", "C")
         Dim f = Session.Find(Of frmRelate)(OpenFresh("Analysis", "Analysis Relationships", "Analysis Relationships"))
         Dim divisions = f.dgvDiv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("DIVISION").Value)).ToList()
         Assert.Contains("RETAIL", divisions)
@@ -438,10 +507,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub PerformanceTargetsSavesADivisionsTarget()
         AddPeriods("s3ACCOUNTPERIODS", 970000)
-        Dim d = SystemOption(Of frmCustTypes)(Function(m) m.bbiDivisions)
-        d.txtDivName.Text = "North"
-        d.txtDivCode.Text = "NO"
-        Assert.Empty(s.Saying(Sub() Invoke(d.btnAddNewDiv, "OnClick", EventArgs.Empty)))
+        EnterDivision("North", "NO")
         Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
         Assert.Equal("Division", f.cbType.Text)
         f.txtTarName.Text = "North push"
@@ -462,11 +528,11 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub IntakeAnalysisTotalsTheUnitsOrdered()
         AddPeriods("agACCOUNTPERIODS", 980000)
-        Insert("s3STAFFDIVISIONS", "SYSID, CODE, DIVISION", 990001, "IN", "Intake")
-        Insert("s3CUSTOMERTYPES", "SYSID, CODE, DESCRIPTION, DIVISIONID", 990002, "TR", "Trade", 990001)
+        EnterDivision("Intake", "IN", "Trade", "TR")
+        Dim trade = CInt(Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
         Insert("s3STOCKTYPES", "SYSID, sTYPECODE, sTYPEDESC", 990003, "99", "Doors")
         Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, 990003)
-        Insert("s3CUSTOMER", "SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE", 990005, 990, "Trade Doors Ltd", "", 990002)
+        Insert("s3CUSTOMER", "SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE", 990005, 990, "Trade Doors Ltd", "", trade)
         Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, 990005, Today.ToString("MM/dd/yyyy"))
         Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
         Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
@@ -651,13 +717,31 @@ Public Class HrJobs
         Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
+    ' A training course as HR's maintenance screen makes one (once a session): New Course, the name,
+    ' description and length, a level added with its box's button, Save.
+    Private Sub EnterCourse(ByVal name As String)
+        If Not Sql("SELECT SYSHRTRAININGCOURSES FROM agHRTRAININGCOURSES WHERE sCOURSENAME = ?", name).EOF Then Return
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
+        Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        Assert.Empty(s.Saying(Sub() m.bttnNew.PerformClick()))
+        m.txtName.Text = name
+        m.memoDesc.Text = "Basic " & name.ToLower()
+        m.txtDays.Text = "1"
+        m.txtHours.Text = "0"
+        m.txtMins.Text = "0"
+        m.txtLvlAdd.Text = "Beginner"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Empty(s.Saying(Sub() press.Invoke(m.txtLvlAdd, {m.txtLvlAdd.Properties.Buttons(0)})))
+        Assert.Empty(s.Saying(Sub() m.bttnSave.PerformClick()))
+    End Sub
+
     ' The schedule's pages load what was entered as they are chosen: the courses page the courses
-    ' set up under HR maintenance, the special dates page the company's special dates.
+    ' set up under HR maintenance, the special dates page a special date entered on it (New, the
+    ' name, dates and times, Save).
     <Fact>
     Public Sub SchedulePagesLoadAsTheyAreChosen()
-        Sql("INSERT INTO agHRTRAININGCOURSES (SYSHRTRAININGCOURSES, iLEVELS, sCOURSENAME, sDESC, iDAYS, iHOURS, iMINS) VALUES (?, ?, ?, ?, ?, ?, ?)", 950101, 1, "First Aid", "Basic first aid", 1, 0, 0)
-        Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sNOTES, sAUTHORISEDBY, sNAME, bPAYED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-            950102, "-1", "12/26/" & Today.Year & " 09:00:00", "12/26/" & Today.Year & " 17:00:00", "Holiday", "Office closed", "ADMIN", "Boxing Day", "True")
+        EnterCourse("First Aid")
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         s.Boxes.Run(Sub() hr.barbttnSched.PerformClick())
         Dim sched = Session.Find(Of frmHRSched)(hr)
@@ -668,7 +752,18 @@ Public Class HrJobs
         Next
         Assert.Contains("First Aid", names(sched.gridviewSchedCourses, "Course Name"))
         Assert.Empty(s.Saying(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
+        Assert.Empty(s.Saying(Sub() sched.bttnSave.PerformClick()))
+        sched.txtName.Text = "Boxing Day"
+        sched.memoDesc.Text = "Office closed"
+        sched.dateStart.EditValue = New Date(Today.Year, 12, 26)
+        sched.dateEnd.EditValue = New Date(Today.Year, 12, 26)
+        sched.timeStart.EditValue = New Date(Today.Year, 12, 26, 9, 0, 0)
+        sched.timeEnd.EditValue = New Date(Today.Year, 12, 26, 17, 0, 0)
+        sched.chkPayed.Checked = True
+        Assert.Empty(s.Saying(Sub() sched.bttnSave.PerformClick()))
         Assert.Contains("Boxing Day", names(sched.gridviewDates, "Name"))
+        Assert.Equal({"-1|12/26/" & Today.Year & " 09:00|12/26/" & Today.Year & " 17:00|Holiday|Office closed|ADMIN|True"},
+                     Rows("SELECT sSTAFFID, CONVERT(varchar(10), dSTART, 101) + ' ' + CONVERT(varchar(5), dSTART, 108), CONVERT(varchar(10), dEND, 101) + ' ' + CONVERT(varchar(5), dEND, 108), sTYPE, sNOTES, sAUTHORISEDBY, bPAYED FROM agHRSTAFFATTENDANCE WHERE sNAME = ?", "Boxing Day"))
     End Sub
 
     ' Time and Attendance opens in the HR screen with no message; its card view of who is in is
