@@ -53,8 +53,7 @@ Public MustInherit Class AnalysisHrItSteps
         m.Invoke(target, {e})
     End Sub
 
-    ' Customers, outlets and orders a test adds are taken out again when it ends: the other jobs'
-    ' screens of the same session count every customer.
+    ' Stock, customers, outlets and orders a test adds by SQL are taken out again when it ends.
     Private ReadOnly added As New List(Of String())
 
     ' A department of staff (once a session): no screen enters one.
@@ -62,10 +61,51 @@ Public MustInherit Class AnalysisHrItSteps
         If Sql("SELECT SYSID FROM s3STAFFDEPARTMENTS WHERE DEPARTMENT = ?", name).EOF Then Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
     End Sub
 
-    Protected Sub AddCustomer(ByVal id As Integer, ByVal no As Integer, ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", id, no, name, "")
-        added.Add({"s3CUSTOMER", id.ToString()})
-    End Sub
+    ' A customer as Customers enters one (once a session): New, the name, address and contact, the
+    ' first of each list, Save New, Yes. Gives its customer number. The credit and manager codes
+    ' its lists offer are added first on System Options > Lookup Maintenance, and an outlet on
+    ' Sales Outlets (once).
+    Protected Function EnterCustomer(ByVal name As String) As Integer
+        Dim found = Function() Sql("SELECT CUSTOMERNO FROM s3CUSTOMER WHERE NAME = ?", name)
+        If Not found().EOF Then Return CInt(found().Fields(0).Value)
+        EnterOutlet(1, "Head Office")
+        If Sql("SELECT SYSID FROM s3CUSTOMERCREDIT").EOF Then
+            Dim l = SystemOption(Of frmLUMaint)(Function(m) m.bbiLUMaint)
+            For Each code In {({"Credit Codes", "cCODE", "C30"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+                l.GridViewTables.FocusedRowHandle = Enumerable.Range(0, l.GridViewTables.RowCount).Single(Function(i) CStr(l.GridViewTables.GetRowCellValue(i, "Table")) = code(0))
+                s.Boxes.Run(Sub() Click(l.btnAddNew))
+                l.GridViewTableDetails.SetRowCellValue(l.GridViewTableDetails.RowCount - 1, code(1), code(2))
+                If code(1) = "cCODE" Then l.GridViewTableDetails.SetRowCellValue(l.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
+                Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Click(l.btnSaveNew)))
+            Next
+        End If
+        Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
+        Next
+        Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
+        Return CInt(found().Fields(0).Value)
+    End Function
+
+    ' A sales outlet as System Options > Sales Outlets adds one, of the shipped System division and
+    ' customer type (once a session). Gives its SYSID.
+    Protected Function EnterOutlet(ByVal no As Integer, ByVal name As String) As Integer
+        Dim found = Function() Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", name)
+        If found().EOF Then
+            Dim f = SystemOption(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
+            f.txtOutletNo.Text = no.ToString() : f.txtAccNo.Text = "OUT" & no : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
+            f.cboxStatus.Text = "OK" : f.cboxType.Text = "System" : f.cboxDivision.Text = "System"
+            f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
+            Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Saying(Sub() Click(f.btnAddNew)))
+        End If
+        Return CInt(found().Fields(0).Value)
+    End Function
 
     Protected Sub Insert(ByVal table As String, ByVal columns As String, ParamArray values() As Object)
         Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
@@ -271,13 +311,13 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub LogLogsACall()
         EnterLogTypes()
-        AddCustomer(921003, 501, "Bloggs Kitchens")
+        Dim cust = EnterCustomer("Bloggs Kitchens")
         Dim carol = EnterStaff("Carol", "Service", "Administration", True, True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         Assert.Equal({"Start a New Job?"}, s.Saying(Sub() f.btnStartNew.PerformClick()).Select(Function(m) m.Substring(m.LastIndexOf("Continue and ") + 13)))
         Dim jobNo = f.txtJobNo.Text
         Assert.Equal({"You must choose a Customer for the Job."}, s.Saying(Sub() f.btnSave.PerformClick()))
-        f.txtCustNo.Text = "501"
+        f.txtCustNo.Text = cust.ToString()
         f.cboxComType.Text = "Telephone"
         f.cboxReqType.Text = "Fault"
         f.cboxPriority.Text = "HIGH"
@@ -296,12 +336,12 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub LogGivesACallToStaffWithNoLogin()
         EnterLogTypes()
-        AddCustomer(921013, 502, "Smith Joinery")
+        Dim cust = EnterCustomer("Smith Joinery")
         Dim nora = EnterStaff("Nora", "Nologin", "Administration", True)
         Dim f = Session.Find(Of frmCustServLog)(OpenFresh("Customer Services", "Log", "Customer Services Log"))
         s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
         Dim jobNo = CInt(f.txtJobNo.Text)
-        f.txtCustNo.Text = "502"
+        f.txtCustNo.Text = cust.ToString()
         f.cboxComType.Text = "Letter"
         f.cboxReqType.Text = "Fault"
         f.cboxPriority.Text = "LOW"
@@ -361,11 +401,11 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub LogManagementCountsEachPersonsCalls()
         AddDepartment(930001, "SALES OFFICE")
-        AddCustomer(930003, 504, "Office Interiors")
+        Dim cust = EnterCustomer("Office Interiors")
         EnterStaff("Sally", "Office", "SALES OFFICE", True)
         Dim due = New Date(Today.Year, Today.Month, 1)
-        LogCall(504, "HIGH", "Sally Office", "OPEN", due)
-        LogCall(504, "HIGH", "Sally Office", "COMPLETED", due)
+        LogCall(cust, "HIGH", "Sally Office", "OPEN", due)
+        LogCall(cust, "HIGH", "Sally Office", "COMPLETED", due)
         Dim f = Session.Find(Of frmCustServManage)(OpenFresh("Customer Services", "Log Management", "Customer Services Log Management"))
         Assert.Empty(s.Saying(Sub() f.btnThisMonth.PerformClick()))
         Dim row = f.lviewData.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = "SALLY OFFICE")
@@ -406,10 +446,10 @@ Public Class AnalysisHrItJobs
     ' customer, the request type and the priority.
     <Fact>
     Public Sub LogSchedulerShowsTheDaysCalls()
-        AddCustomer(921022, 503, "Green Homes")
+        Dim cust = EnterCustomer("Green Homes")
         EnterStaff("Carol", "Service", "Administration", True, True)
-        Dim open = LogCall(503, "HIGH", "Carol Service", "OPEN", Today)
-        LogCall(503, "HIGH", "Carol Service", "COMPLETED", Today)
+        Dim open = LogCall(cust, "HIGH", "Carol Service", "OPEN", Today)
+        LogCall(cust, "HIGH", "Carol Service", "COMPLETED", Today)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = OpenFresh("Customer Services", "Log Scheduler", "Customer Services Log Scheduler")))
         Dim f = Session.Find(Of frmCustServSched)(page)
@@ -423,10 +463,10 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub SalesAnalysisChartsThePeriods()
         AddPeriods("s3ACCOUNTPERIODS", 970000)
-        Insert("s3SALESOUTLETS", "SYSID, NAME", 923001, "North Shop")
-        Insert("s3SALESOUTLETS", "SYSID, NAME", 923002, "South Shop")
+        Dim north = EnterOutlet(11, "North Shop")
+        EnterOutlet(12, "South Shop")
         ' an order taken today at the North Shop, as Sales Orders saves its order and its order info
-        Insert("s3ORDERS", "SYSID, ORDDATE, SALESOUTLET", 923003, Today.ToString("MM/dd/yyyy"), 923001)
+        Insert("s3ORDERS", "SYSID, ORDDATE, SALESOUTLET", 923003, Today.ToString("MM/dd/yyyy"), north)
         Insert("s3ORDERINFO", "SYSID, sORDERID", 923004, 923003)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = s.OpenBehindGate("Analysis", "Sales Analysis")))
