@@ -62,10 +62,10 @@ Public MustInherit Class AnalysisHrItSteps
     End Sub
 
     ' A customer as Customers enters one (once a session): New, the name, address and contact, the
-    ' first of each list, Save New, Yes. Gives its customer number. The credit and manager codes
-    ' its lists offer are added first on System Options > Lookup Maintenance, and an outlet on
-    ' Sales Outlets (once).
-    Protected Function EnterCustomer(ByVal name As String) As Integer
+    ' first of each list (dropped down: some fill then), the customer type, Save New, Yes. Gives its
+    ' customer number. The credit and manager codes its lists offer are added first on System
+    ' Options > Lookup Maintenance, and an outlet on Sales Outlets (once).
+    Protected Function EnterCustomer(ByVal name As String, Optional ByVal type As String = "System") As Integer
         Dim found = Function() Sql("SELECT CUSTOMERNO FROM s3CUSTOMER WHERE NAME = ?", name)
         If Not found().EOF Then Return CInt(found().Fields(0).Value)
         EnterOutlet(1, "Head Office")
@@ -86,9 +86,11 @@ Public MustInherit Class AnalysisHrItSteps
         f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
         f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
         For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            s.Boxes.Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
             c.SelectedIndex = -1
             c.SelectedIndex = 0
         Next
+        f.cboxCustType.SelectedItem = type
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
         Return CInt(found().Fields(0).Value)
     End Function
@@ -251,7 +253,8 @@ Public MustInherit Class AnalysisHrItSteps
     End Function
 
     ' Twelve monthly periods of this year and of last year, as the period set-up writes them into
-    ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it).
+    ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it). No
+    ' screen of these editions enters them: their Company Information drops its Period Admin page.
     Protected Sub AddPeriods(ByVal table As String, ByVal firstId As Integer)
         If CInt(Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
         For Each y In {Today.Year - 1, Today.Year}
@@ -321,6 +324,8 @@ Public Class AnalysisHrItJobs
         f.cboxComType.Text = "Telephone"
         f.cboxReqType.Text = "Fault"
         f.cboxPriority.Text = "HIGH"
+        s.Boxes.Run(Sub() Invoke(f.cboxGivenTo, "OnDropDown", EventArgs.Empty))
+        Assert.Contains("Carol Service", f.cboxGivenTo.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
         f.cboxGivenTo.Text = "Carol Service"
         f.txtNotes.Text = "Door hinge broken"
         Dim said = s.Saying(Sub() f.btnSave.PerformClick())
@@ -569,11 +574,15 @@ Public Class AnalysisHrItJobs
     Public Sub IntakeAnalysisTotalsTheUnitsOrdered()
         AddPeriods("agACCOUNTPERIODS", 980000)
         EnterDivision("Intake", "IN", "Trade", "TR")
-        Dim trade = CInt(Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
-        Insert("s3STOCKTYPES", "SYSID, sTYPECODE, sTYPEDESC", 990003, "99", "Doors")
-        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, 990003)
-        Insert("s3CUSTOMER", "SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE", 990005, 990, "Trade Doors Ltd", "", trade)
-        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, 990005, Today.ToString("MM/dd/yyyy"))
+        ' (the stock type as Stock Types adds it; the item and the order as the stock and order screens write them)
+        Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types", "Stock Types"))
+        types.txtCode.Text = "99"
+        types.txtDesc.Text = "Doors"
+        Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
+        Dim doors = Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "99").Fields(0).Value
+        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, doors)
+        Dim cust = CInt(Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Trade Doors Ltd", "Trade")).Fields(0).Value)
+        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, cust, Today.ToString("MM/dd/yyyy"))
         Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
         Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
         Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
