@@ -88,6 +88,28 @@ Public MustInherit Class BetaScreens
         Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
 
+    ' A System Options screen opened afresh by its ribbon button.
+    Protected Function SysScreen(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
+        Dim m = SystemOptions()
+        For Each p In m.xtcSystem.TabPages.Cast(Of XtraTabPage)().ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() item(m).PerformClick())
+        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
+    End Function
+
+    ' A member of staff who sells, as a user enters one in Staff/Users: Clear, the names, the shipped
+    ' division and department, Save New Staff (Yes), then Can Sell ticked on the saved row.
+    Protected Sub EnterSeller(ByVal forename As String, ByVal surname As String)
+        Dim f = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+        Click(f.btnClear)
+        f.txtForename.Text = forename : f.txtSurname.Text = surname
+        f.cboxDivision.SelectedItem = "System" : f.cboxDept.SelectedItem = "Administration"
+        Assert.Equal({"Are you sure you want to save the new staff member?"}, Click(f.btnSaveNewStaff))
+        Assert.Equal(surname, CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Surname")))
+        Assert.Empty(s.Saying(Sub() f.clboxOpts.Items(3).CheckState = CheckState.Checked))
+    End Sub
+
     ' A published stock item (its master, type, description and structure rows) costed in an available
     ' range (made if no range has that name), as Stock Records and Ranges write them.
     Protected Sub StockItem(ByVal id As Integer, ByVal code As String, ByVal range As String, Optional ByVal price As Integer = 20)
@@ -129,6 +151,115 @@ Public Class BetaJobs
 
     Public Sub New(ByVal s As CrmSession)
         MyBase.New(s)
+    End Sub
+
+    ' What the campaign and the order of these jobs need, entered once a session through the screens
+    ' that write it: a credit and a manager code (Lookup Maintenance), a customer type whose orders
+    ' price themselves (Divisions/Customer Types), an outlet of that type (Sales Outlets), a seller
+    ' and a campaign role (Staff/Users), two campaign tasks (Task Admin), three customers of the type
+    ' (CRM Customers), a colour (Colours), the order levels (Sales Order Maint.) and a route through
+    ' the customers' post code scheduled a month ahead with a van (Manage Routes, Route Schedules).
+    Private Shared entered As frmBellerophon
+    Private Sub EnterShared()
+        If entered Is s.Main Then Return
+        entered = s.Main
+        Dim lu = SysScreen(Of frmLUMaint)(Function(m) m.bbiLUMaint)
+        For Each t In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+            lu.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lu.GridViewTables.RowCount).Single(Function(i) CStr(lu.GridViewTables.GetRowCellValue(i, "Table")) = t(0))
+            Click(lu.btnAddNew)
+            lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, t(1), t(2))
+            If t(1) = "cCODE" Then lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
+            Assert.Equal({"Save the New Table Information?"}, Click(lu.btnSaveNew))
+        Next
+        Dim ct = SysScreen(Of frmCustTypes)(Function(m) m.bbiDivisions)
+        ct.txtCustName.Text = "Trade" : ct.txtCustCode.Text = "TRADE" : ct.cboxCustDivision.SelectedItem = "System" : ct.chkboxAutoCalc.Checked = True
+        Assert.Empty(Click(ct.btnAddNewCust))
+        Dim so = SysScreen(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
+        so.txtOutletNo.Text = "1" : so.txtAccNo.Text = "SHOW1" : so.txtOutletName.Text = "Showroom" : so.txtCredLimit.Text = "0"
+        so.cboxStatus.Text = "OK" : so.cboxType.Text = "Trade" : so.cboxDivision.Text = "System" : so.txtAdd1.Text = "1 Mill Lane" : so.txtTelNo.Text = "0123"
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, Click(so.btnAddNew))
+        EnterSeller("Sally", "Sales")
+        Dim su = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+        Dim jr = Session.Find(Of frmStaffRole)(su.xtcStaffNew.TabPages(1))
+        Reveal(jr.comboStaff)
+        jr.txtCustRole.Text = "Campaigner" : jr.comboStaff.SelectedIndex = 0 : jr.comboEscStaff.SelectedIndex = 0 : jr.comboType.SelectedItem = "Campaign"
+        Assert.Empty(Click(jr.bttnAddRole))
+        Dim ta = SysScreen(Of frmNewTask)(Function(m) m.bbiCRMTaskAdmin)
+        For Each t In {({"Mail shot", "3", "Send the leaflet"}), ({"Follow-up call", "5", "Ring the customer"})}
+            ta.lsbTaskType.SelectedItem = "Campaign"
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ta.lsbTaskType, {EventArgs.Empty}))
+            ta.lsbRoles.SelectedItem = "Campaigner"
+            ta.txtTaskName.Text = t(0) : ta.txtTimeConstraint.Text = t(1) : ta.txtTaskDesc.Text = t(2) : ta.ComboBoxEdit1.SelectedItem = "1 Day" : ta.txtStartDelay.Text = "0"
+            Assert.Empty(Click(ta.SimpleButton3))
+            Assert.Equal("The task '" & t(0).ToUpper() & "' has been added into the database.", ta.lblMessage.Text)
+        Next
+        For Each name In {"Alder Co", "Birch Co", "Rowan Homes"}
+            For Each p In s.Main.xtcMain.TabPages.Cast(Of XtraTabPage)().Where(Function(x) x.Text = "CRM Customers").ToList()
+                p.Dispose()
+            Next
+            Dim cu = Session.Find(Of frmCusts)(s.Open("C.R.M", "CRM Customers"))
+            s.Boxes.Run(Sub() cu.btnNew.PerformClick())
+            cu.txtCustName.Text = name : cu.txtCreditLimit.Text = "10000"
+            cu.txtAdd1.Text = "1 Mill Lane" : cu.txtAdd2.Text = "Town" : cu.txtAdd3.Text = "County" : cu.txtAdd4.Text = "Region"
+            cu.txtPostCode.Text = "AB1 2CD" : cu.txtTelno.Text = "0123456" : cu.txtContactF.Text = "Ann" : cu.txtContactS.Text = "Smith"
+            For Each c In {cu.cboxCredCode, cu.cboxStatus, cu.cboxOutlet, cu.cboxManagerCode, cu.cboxTitle}
+                c.SelectedIndex = 0
+            Next
+            cu.cboxCustType.SelectedItem = "Trade"
+            Assert.Contains("New Customer Details Saved.", s.Saying(Sub() cu.btnSave.PerformClick()))
+        Next
+        Dim co = Session.Find(Of frmColours)(s.OpenBehindGate("Stock & M.R.P", "Colours"))
+        co.tbColourName.Text = "Ivory" : co.tbCode.Text = "IV" : co.tbDescription.Text = "Ivory" : co.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() co.btAdd.PerformClick()))
+        Dim sm = SystemOptions()
+        Dim ml = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
+        sm.bSOMaint = True
+        For Each l In {({"Type", "STANDARD"}), ({"Charge Type", "INVOICE"}), ({"Cross Charge", "NONE"}), ({"New/Additional", "NEW"}), ({"Full/Sundry", "FULL"})}
+            Dim level = ml.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(x) x.lblType.Text = l(0))
+            level.txtName.Text = l(1)
+            Assert.Empty(Click(level.btnAdd))
+        Next
+        EnterRoute("North", Today.AddDays(30))
+    End Sub
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
+    ' Routes > Add Route names it with two way points (a new route is for every order type); Route
+    ' Schedules schedules it weekly on that day's weekday for that one week; Add Van adds a van;
+    ' Assign Vans puts the van on the scheduled route. The post codes' grid references come with the
+    ' post office's list and the van sizes with the sizes kept: no screen enters them.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town'), ('AB2 3EF', '401000', '801000', 'Town')")
+        Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 990597, "7.5 tonne")
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        r.txtRouteName.Text = name : r.txtRouteDesc.Text = name : r.cbEnabled.Checked = True
+        For Each p In {"AB1 2CD", "AB2 3EF"}
+            r.txtWayCode.Text = p
+            r.txtWayPointDist.Text = "10"
+            Assert.Empty(Click(r.btnAddPoint))
+        Next
+        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved."}, Click(r.btnSaveRoute))
+        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
+        sched.rbWeekly.Checked = True
+        sched.dtpStartDate.Value = day
+        sched.dtpEndDate.Value = day.AddDays(6)
+        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
+        Assert.Equal({"Save this Route Schedule?", "The Route Schedule has been Saved."}, Click(sched.btnSaveSched))
+        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        v.txtVanName.Text = "Van 1" : v.cboxVanSize.SelectedIndex = 0 : v.txtVanDistance.Text = "100" : v.txtVanCapacity.Text = "10"
+        Assert.Equal({"Save the Van Details?", "The Van details have been Saved."}, Click(v.btnSaveVan))
+        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
+        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
+        a.dtpTo.Value = day
+        Click(a.btnRefreshVans)
+        Click(a.btnRefreshSchedRoutes)
+        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "Van 1").Selected = True)
+        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
+        Assert.Equal({"Assign Van 'Van 1' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."}, Click(a.btnAssignVan))
     End Sub
 
     ' Dispatch Types (Dispatch): two types, each linked to a product found by its code; a third with a
@@ -240,12 +371,7 @@ Public Class BetaJobs
     ' is refused.
     <Fact>
     Public Sub CampaignsStartsACampaignOfTwoCustomersAndShowsItsProgress()
-        ' (the campaign tasks and the customers, as CRM Task Admin and CRM Customers write them)
-        Sql("INSERT INTO agTASKADMIN (sysTaskAdmin, sTaskName, sTaskType, taskDisabled, iTimeConstraint, remindHours, sDesc) VALUES (?, ?, 'Campaign', 'False', 3, 24, ?), (?, ?, 'Campaign', 'False', 5, 24, ?)",
-            990401, "Mail shot", "Send the leaflet", 990402, "Follow-up call", "Ring the customer")
-        For Each c In {({"990411", "990411", "Alder Co"}), ({"990412", "990412", "Birch Co"})}
-            Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, TYPE) VALUES (?, ?, ?, '', 1)", c(0), c(1), c(2))
-        Next
+        EnterShared()
         InGroupOf(s.Main.nbiCRMCampaign)
         Dim cs = Place(New frmCampaigns With {.myDad = s.Main}, s.Main.xtcMain, "CRM Campaigns", Sub(x) x.initPage())
         s.Main.bCRMCampaigns = True
@@ -268,7 +394,7 @@ Public Class BetaJobs
         Next
         Assert.Equal({"The campaign you've entered it due to start today, would you like to start it now?"}, Click(f.btnAddCustomers))
         Assert.Equal("Started", f.txtCampStatus.Text)
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agCAMPAIGNCUSTS cc JOIN agTASKASSIGN t ON t.sysTaskAssign = cc.SYSTASKID WHERE t.sysTaskAdmin = 990402 AND t.sStatus = 'Open'"))
+        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agCAMPAIGNCUSTS cc JOIN agTASKASSIGN t ON t.sysTaskAssign = cc.SYSTASKID JOIN agTASKADMIN a ON a.sysTaskAdmin = t.sysTaskAdmin WHERE a.sTaskName = ? AND t.sStatus = 'Open'", "Follow-up call"))
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbCampaignProg)
         Dim p = cs.myCampaignProg
         Assert.Equal({"Follow-up call Open 2", "Mail shot Open 1"}, p.grdProgress.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value & " " & r.Cells(2).Value))
@@ -280,38 +406,14 @@ Public Class BetaJobs
     ' customer is refused.
     <Fact>
     Public Sub SalesNewKeysAnOrderAndMakesItLive()
+        EnterShared()
         StockItem(990500, "DOOR1", "Shaker")
         StockItem(990510, "DRAWER1", "Shaker", 35)
+        Dim ivory = Scalar("SELECT SYSID FROM s3COLOURS WHERE cNAME = ?", "Ivory")
         ' (both sold for kitchens in Ivory, as Stock Details and Stock Colours tick them)
         Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, 990500, 990519, 990510)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, 990520), (?, ?, 990520)", 990508, 990500, 990518, 990510)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?), (?, ?, ?)", 990508, 990500, ivory, 990518, 990510, ivory)
         Sql("INSERT INTO s3ORDERHANDING (SYSID, bDEFAULT, hCODE, hDESCRIPTION) VALUES (?, 'True', 'N', 'None')", 990580)   ' (a handing: no screen enters them)
-        ' (a colour, a customer type whose orders price themselves, a sales outlet, a customer and its addresses,
-        ' as Colours, Customer Types, Sales Outlets and CRM Customers save them)
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, 'True')", 990520, "Ivory", "IV", "Ivory")
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONID, bSOAUTOCALC, bUSEOUTLETDISC, bUSECREDCHECK, bLIMITDELDATES, bOVERIDEDISC, bACKCHECK, iFCOL, iBCOL, sTEXT) VALUES (?, ?, ?, 0, 0, 'True', 'False', 'False', 'False', 'False', 'False', -16777216, -1, '')", 990530, "TRADE", "Trade")
-        Sql("INSERT INTO s3SALESOUTLETS (SYSID, NAME, ACCOUNTNO, CUSTOMERNO, CREDITLIMIT, STATUS, TYPE, DISCOUNT, DISPDISC, MARKUP) VALUES (?, 'Showroom', 'SHOW1', ?, 0, 1, ?, 0, 0, 0)", 990535, 990535, 990530)
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, STATUS, CREDITLIMIT, RETAILOUTLET) VALUES (?, ?, ?, ?, 'True', ?, 1, 10000, ?)", 990540, 990540, "Rowan Homes", "ROW1", 990530, 990535)
-        Dim cols = {"ADDRESS1", "POSTCODE", "INVOICE", "DELIVERY", "HEADOFFICE", "ADDRESS2", "ADDRESS3", "ADDRESS4", "ADDRESS5", "TELNO", "FAX", "MOBILE", "EMAIL", "WEBSITE", "CONTACTTITLE", "CONTACTFORENAME", "CONTACTSURNAME"}
-        For Each a In {({"990541", "Y", "N", "Y"}), ({"990542", "N", "Y", "N"})}   ' (its invoice address, and a delivery copy)
-            Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, " & String.Join(", ", cols) & ") VALUES (?, ?" & String.Concat(cols.Select(Function(c) ", ?")) & ")",
-                {CObj(a(0)), 990540, "1 Mill Lane", "AB1 2CD", a(1), a(2), a(3)}.Concat(cols.Skip(5).Select(Function(c) CObj(""))).ToArray())
-        Next
-        Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, 0, 'SALLY', 'Sally', 'Sales', 1, 'True', 'True', 'False', '')", 990550)   ' (as Staff and Users saves a sales person)
-        ' (the postcode's grid reference: no screen enters the post office's list; a route through it for
-        ' kitchens, scheduled a month ahead with a van, as Route Maintenance and the route schedule write them)
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town')")
-        Sql("INSERT INTO s3DISPROUTES (SYSID, rROUTENAME, rROUTEDESC, rENABLED, rHIDE, rFORCE, rKIT, rBED, rBATH) VALUES (?, 'North', 'North', 'True', 'False', 'False', 'True', 'False', 'False')", 990590)
-        Sql("INSERT INTO s3DISPROUTESWAYPOINTS (SYSID, rORDER, rROUTEID, rWAYREFE, rWAYREFN, rWAYDIST) VALUES (?, 1, ?, '400000', '800000', 10)", 990591, 990590)
-        Sql("INSERT INTO agDISPROUTETYPES (SYSDISPROUTETYPES, iORDLVL1ID, iROUTEID) VALUES (?, 1, ?)", 990592, 990590)
-        Sql("INSERT INTO s3DISPROUTESCHEDID (SYSID, sSCHEDID) VALUES (?, ?)", 990593, 990590)
-        Sql("INSERT INTO s3DISPSCHEDULEDROUTES (SYSID, dROUTEID, dDATE) VALUES (?, ?, ?)", 990594, 990593, Today.AddDays(30).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3DISPVANS (SYSID, vNAME, vCAPACITY, vOUTLET) VALUES (?, 'Van 1', 10, -1)", 990595)
-        Sql("INSERT INTO s3DISPSCHEDVANS (SYSID, vROUTEID, vSCHEDROUTEID, vVANID) VALUES (?, ?, ?, ?)", 990596, 990590, 990594, 990595)
-        ' (order levels as Sales Order Maint. adds them)
-        For Each l In {({"2", "STANDARD"}), ({"4", "INVOICE"}), ({"5", "NONE"}), ({"6", "NEW"}), ({"7", "FULL"})}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & l(0) & " (SYSID, lDESC) VALUES (?, ?)", 990570 + CInt(l(0)), l(1))
-        Next
         ' (an invoice value summing the two items' types, as Invoice Admin saves it)
         Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50,51', 'False', '', 'False', 0)", 990560)
 
@@ -328,7 +430,7 @@ Public Class BetaJobs
         Assert.Empty(Click(f.btnUseCustDetails))
         Assert.Equal("Rowan Homes", f.txtCustName.Text)
         Assert.Empty(Click(f.btnCopyFromCust))
-        Assert.Equal("990542", Scalar("SELECT DELADDID FROM s3ORDERS WHERE SYSID = ?", ord))
+        Assert.Equal(Scalar("SELECT a.SYSID FROM s3CUSTOMERADDRESSES a JOIN s3CUSTOMER c ON c.SYSID = a.CUSTOMERID WHERE c.NAME = ? AND a.DELIVERY = 'Y'", "Rowan Homes"), Scalar("SELECT DELADDID FROM s3ORDERS WHERE SYSID = ?", ord))
         f.txtSalesPerson.Text = "Sally Sales"
         f.txtCustRef.Text = "Kitchen refit"
         f.txtDefRange.Text = "Shaker"
@@ -337,7 +439,7 @@ Public Class BetaJobs
             DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
         Next
         Assert.Equal({"Update the Order Information?", "Order Information Updated."}, Click(f.btnUpdateInfo))
-        Assert.Equal("990550", Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+        Assert.Equal(Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
         f.txtFindSO.Text = ord
         Assert.Empty(Key(f.txtFindSO, Keys.Enter))
         Assert.Equal("Shaker", f.txtDefRange.Text)
@@ -353,7 +455,7 @@ Public Class BetaJobs
         Assert.Equal("Live Order", f.txtOrdStatus.Text)
         Assert.Equal(CStr(s3GBCode.cnstLIVEORDER), Scalar("SELECT ORDSTATUS FROM s3ORDERS WHERE SYSID = ?", ord))
         Assert.Equal(Today.AddDays(30).ToString("MM/dd/yyyy"), CDate(Scalar("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord)).ToString("MM/dd/yyyy"))
-        Assert.Equal("990594", Scalar("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord))
+        Assert.Equal("North", Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
     End Sub
 End Class
 
@@ -377,10 +479,8 @@ Public Class BetaSecurityCodesJob
         Assert.Equal(0, f.gvStaff.RowCount)
         generate()
         Assert.Equal({"There is no staff member selected."}, Click(f.btnAssignCode))
-        ' (two staff who sell, as Staff and Users saves them)
-        For Each st In {({"990301", "Sam", "Seller"}), ({"990302", "Tess", "Trader"})}
-            Sql("INSERT INTO s3STAFF (SYSID, USERid, STAFFID, FORENAME, SURNAME, DEPARTMENT, ENABLED, CANSELL, CUSTSERV, EMAIL) VALUES (?, 0, ?, ?, ?, 1, 'True', 'True', 'False', '')", st(0), st(1).ToUpper(), st(1), st(2))
-        Next
+        EnterSeller("Sam", "Seller")
+        EnterSeller("Tess", "Trader")
         Click(f.btnRefresh)
         Assert.Equal({"Sam Seller", "Tess Trader"}, Enumerable.Range(0, f.gvStaff.RowCount).Select(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "Staff Member"))))
         Dim codes As New List(Of String)
@@ -393,7 +493,7 @@ Public Class BetaSecurityCodesJob
             Assert.Equal("", f.txtSecCode.Text)
             Assert.False(f.btnAssignCode.Enabled)
         Next
-        Assert.Equal(codes(0), Scalar("SELECT sCODE FROM s3SECCODES WHERE sSTAFFID = ? AND sUSED = 'False'", "990301"))
-        Assert.Equal(codes(1), Scalar("SELECT sCODE FROM s3SECCODES WHERE sSTAFFID = ? AND sUSED = 'False'", "990302"))
+        Assert.Equal(codes(0), Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Seller"))
+        Assert.Equal(codes(1), Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Trader"))
     End Sub
 End Class
