@@ -110,18 +110,71 @@ Public MustInherit Class BetaScreens
         Assert.Empty(s.Saying(Sub() f.clboxOpts.Items(3).CheckState = CheckState.Checked))
     End Sub
 
-    ' A published stock item (its master, type, description and structure rows) costed in an available
-    ' range (made if no range has that name), as Stock Records and Ranges write them.
-    Protected Sub StockItem(ByVal id As Integer, ByVal code As String, ByVal range As String, Optional ByVal price As Integer = 20)
-        Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 4, CStr((id Mod 1000) \ 10), "Type of " & code)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sINGUIDE, sMADEIN, sTAGGED, sPUBLISH, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, 'False', 'False', 'False', 'True', 'E')", id + 1, id, code, code & " item", code & " item", id + 4)
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, 600, 720, 18, 1)", id + 5, id)
-        Dim r = Sql("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", range)
-        Dim rangeId = If(r.EOF, id + 2, CInt(r.Fields(0).Value))
-        If r.EOF Then Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", rangeId, range, range)
-        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, ?, 8, ?, ?, 1)", id + 3, price, id, rangeId)
-    End Sub
+    ' Opens a link of a group (behind the trial's gate) with its tab closed first.
+    Protected Function OpenFresh(ByVal group As String, ByVal item As String) As XtraTabPage
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of XtraTabPage)().Where(Function(x) x.Text = item).ToList()
+            p.Dispose()
+        Next
+        Return s.OpenBehindGate(group, item)
+    End Function
+
+    ' A click on a control that has no PerformClick, as its Click handler sees it.
+    Protected Function ClickOn(ByVal c As Control) As List(Of String)
+        Reveal(c)
+        Return s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
+    End Function
+
+    ' Runs a step that opens the program's list picker, and ticks and selects its row of the text given.
+    Protected Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' A published stock item in an available range at a list price, as a user keys it: Ranges adds
+    ' the range (available, with the first price group and catalogue type offered) where it is not
+    ' there yet; Stock Records, in edit mode, adds the code, finds it, ticks Published, gives it the
+    ' stock type and colour named (picked from their lists), adds the range (ticked in the list) and
+    ' takes the list price typed on it. Gives the item's stock id.
+    Protected Function StockItem(ByVal code As String, ByVal range As String, Optional ByVal price As Integer = 20, Optional ByVal type As String = Nothing, Optional ByVal colour As String = Nothing) As String
+        If Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", range) = "0" Then
+            Dim r = Session.Find(Of frmRanges)(OpenFresh("Stock & M.R.P", "Ranges"))
+            r.txtRangeName.Text = range
+            s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+            s.Picking(Sub() r.btLUCatType.PerformClick())
+            r.cbAvail.Checked = True
+            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Click(r.btAddRange))
+        End If
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh("Stock & M.R.P", "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbNewItem.Text = code
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(code, f.lProductCode.Text)
+        Assert.Empty(ClickOn(f.cPub))
+        If type IsNot Nothing Then Assert.Empty(PickingRow(type, Sub() ClickOn(f.lStockType)))
+        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
+        f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True
+        Assert.Empty(ClickOn(f.lLpInR))
+        f.EditBox.Text = CStr(price)
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.EditBox, {New KeyPressEventArgs(ChrW(13))}))
+        Return Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code)
+    End Function
 
     ' Runs a step that opens the program's grid pickers (ShowLookupGrid) and answers each with OK on
     ' the row whose column col holds value, or on its first row where it has no such column; gives
@@ -266,7 +319,7 @@ Public Class BetaJobs
     ' code in use is refused.
     <Fact>
     Public Sub DispatchTypesAddsTwoTypesAndRefusesACodeInUse()
-        StockItem(990100, "PARCEL", "Post")
+        Dim parcel = StockItem("PARCEL", "Post")
         InGroupOf(s.Main.nbiDispTypes)
         Dim f = Place(New frmDispTypes With {.myDad = s.Main, .myMum = s.Main, .MainForm = s.Main}, s.Main.xtcMain, "Dispatch Types", Sub(x) x.FormStart())
         s.Main.bDispTypes = True
@@ -280,7 +333,7 @@ Public Class BetaJobs
             Assert.Empty(Click(f.btnAddNew))
         Next
         Assert.Equal({"Large", "Small"}, Enumerable.Range(0, f.GridViewDispTypes.RowCount).Select(Function(i) CStr(f.GridViewDispTypes.GetRowCellValue(i, "Name"))))
-        Assert.Equal("990100", Scalar("SELECT iSTOCKID FROM agDISPATCHTYPES WHERE sCODE = ?", "LP"))
+        Assert.Equal(parcel, Scalar("SELECT iSTOCKID FROM agDISPATCHTYPES WHERE sCODE = ?", "LP"))
         f.txtName.Text = "Medium"
         Assert.Equal({"The code you are trying to add already exists. Please check and try again."}, Click(f.btnAddNew))
         Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agDISPATCHTYPES"))
@@ -290,7 +343,7 @@ Public Class BetaJobs
     ' a percentage over 100 is refused.
     <Fact>
     Public Sub PromoCodesAddsTwoCodesAndRefusesAPercentageOver100()
-        StockItem(990200, "HINGE", "Fittings")
+        Dim hinge = StockItem("HINGE", "Fittings")
         Dim m = SalesOrders()
         Dim f = Place(New frmPromoCodes With {.myDad = s.Main, .myMum = m}, m.xtcSalesOrders, "Promotional Codes", Sub(x) x.FormStart())
         m.bPromoCodes = True
@@ -305,7 +358,7 @@ Public Class BetaJobs
         Assert.Empty(Key(f.txtProdCode, Keys.Enter))
         Assert.Empty(Click(f.btnAddNew))
         Assert.Equal({"HINGE5", "SPRING"}, Enumerable.Range(0, f.GridViewCodes.RowCount).Select(Function(i) CStr(f.GridViewCodes.GetRowCellValue(i, "Code"))))
-        Assert.Equal("990200", Scalar("SELECT p.iTYPE FROM agPROMOPRODS p JOIN agPROMOCODES c ON c.SYSPROMOCODES = p.SYSPROMOCODES WHERE c.sCODE = ?", "HINGE5"))
+        Assert.Equal(hinge, Scalar("SELECT p.iTYPE FROM agPROMOPRODS p JOIN agPROMOCODES c ON c.SYSPROMOCODES = p.SYSPROMOCODES WHERE c.sCODE = ?", "HINGE5"))
         s.Boxes.Run(Sub() f.btnClearDetails.PerformClick())
         f.txtCode.Text = "HALF" : f.txtDesc.Text = "Too much" : f.rgValueType.SelectedIndex = 1 : f.txtValue.Value = 150 : f.rgPromoType.SelectedIndex = 2
         Assert.Equal({"When choosing a Value Type of Precentage the value cannot be more than 100."}, Click(f.btnAddNew))
@@ -407,15 +460,17 @@ Public Class BetaJobs
     <Fact>
     Public Sub SalesNewKeysAnOrderAndMakesItLive()
         EnterShared()
-        StockItem(990500, "DOOR1", "Shaker")
-        StockItem(990510, "DRAWER1", "Shaker", 35)
-        Dim ivory = Scalar("SELECT SYSID FROM s3COLOURS WHERE cNAME = ?", "Ivory")
-        ' (both sold for kitchens in Ivory, as Stock Details and Stock Colours tick them)
-        Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, 990500, 990519, 990510)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?), (?, ?, ?)", 990508, 990500, ivory, 990518, 990510, ivory)
+        ' (a stock type for both items whose order lines are not split one a unit, as Stock Types adds it)
+        Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types"))
+        types.txtCode.Text = "50" : types.txtDesc.Text = "Doors" : types.chkboxSplit.Checked = False
+        Assert.Empty(Click(types.btnAddNew))
+        Dim door = StockItem("DOOR1", "Shaker", 20, "Doors", "Ivory")
+        Dim drawer = StockItem("DRAWER1", "Shaker", 35, "Doors", "Ivory")
+        ' (both sold for kitchens, as Stock Details ticks them)
+        Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
         Sql("INSERT INTO s3ORDERHANDING (SYSID, bDEFAULT, hCODE, hDESCRIPTION) VALUES (?, 'True', 'N', 'None')", 990580)   ' (a handing: no screen enters them)
-        ' (an invoice value summing the two items' types, as Invoice Admin saves it)
-        Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50,51', 'False', '', 'False', 0)", 990560)
+        ' (an invoice value summing the items' type, as Invoice Admin saves it)
+        Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
 
         Dim m = SalesOrders()
         Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
