@@ -91,9 +91,6 @@ Public MustInherit Class BetaScreens
     ' A System Options screen opened afresh by its ribbon button.
     Protected Function SysScreen(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
         Dim m = SystemOptions()
-        For Each p In m.xtcSystem.TabPages.Cast(Of XtraTabPage)().ToList()
-            p.Dispose()
-        Next
         s.Boxes.Run(Sub() item(m).PerformClick())
         Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
     End Function
