@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports DevExpress.XtraNavBar
 
 ' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
@@ -57,26 +57,89 @@ Public Class StockJobs
         s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty}))
     End Sub
 
-    ' A supplier as Suppliers saves one: every box saved, the blank ones as ''.
-    Private Sub Supplier(ByVal id As Integer, ByVal code As String, ByVal name As String)
-        Dim blank = {"sADDRESS1", "sADDRESS2", "sADDRESS3", "sADDRESS4", "sADDRESS5", "sPOSTCODE", "sCOUNTRY", "sPHONE", "sFAX", "sMOBILE", "sCONTACTTITLE",
-                     "sCONTACTFORENAME", "sCONTACTSURNAME", "sCONTACTJOB", "sCONTACT2FORENAME", "sCONTACT2SURNAME", "sCONTACT2TITLE", "sCONTACT2JOB",
-                     "sWEBSITE", "sEMAIL", "sACCOUNTNUMBER"}
-        Sql("INSERT INTO s3SUPPLIERS (SYSID, sCODE, sCOMPANYNAME, sADDEDBY, sLASTUPDBY, sADATETIME, sLDATETIME, sMINORDVALUE, sCREDITLIMIT, sPOCOVERNOTE, VATABLE, bCREATESO, bINTERNAL, SYSCURRENCIES, " &
-            String.Join(", ", blank) & ") VALUES (?, ?, ?, ?, ?, ?, ?, '0', '0', 'False', 'True', 'False', 'False', 1" & String.Concat(blank.Select(Function(c) ", ''")) & ")",
-            id, code, name, s.Main.UserId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-    End Sub
+    ' A supplier saved through Suppliers (its name, code and first address line). Gives its id.
+    Private Function Supplier(ByVal code As String, ByVal name As String) As String
+        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        s.Boxes.Run(Sub() f.btnReset.PerformClick())
+        f.txtSuppName.Text = name
+        f.txtSuppCode.Text = code
+        f.txtAdd1.Text = "1 Mill Lane"
+        Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
+        Return Scalar("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", code)
+    End Function
 
-    ' A published stock item with one range, as Stock Records writes it (its master and description
-    ' rows, a range costing row and the range's levels row), and a location, as Locations writes it.
-    Private Sub StockItemWithARange(ByVal id As Integer, ByVal code As String, ByVal range As String)
-        Sql("INSERT INTO s3STOCKMASTER (SYSID, sDESCRIPTION, sUSERADD, sDATEADD, sTIMEADD) VALUES (?, ?, ?, ?, ?)", id, id + 1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), "01/01/1900 10:00:00")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", id + 6, CStr(id \ 10000), "Type of " & code)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sINGUIDE, sMADEIN, sTAGGED, sPUBLISH, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, 'False', 'False', 'False', 'True', 'E')", id + 1, id, code, code & " item", code & " item", id + 6)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", id + 2, range, range)
-        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sLISTPRICE, sCOSTPRICE, sSTOCKID, sRANGEID, sLEADTIME) VALUES (?, 20, 8, ?, ?, 1)", id + 3, id, id + 2)
-        Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sALLOCATED, sMAX, sMIN, sONORDER, sUNALLOCATED) VALUES (?, ?, ?, 0, 0, 1, 0, 0, 0)", id + 4, id, id + 2)
-        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, 1, 'A', '1')", id + 5, "BIN" & code)
+    ' A supplier tagged against an item's range on the Stock Records Ranges tab (the item's first, so
+    ' its default), with the supplier's code and description for it and, where given, its retail and
+    ' commercial costs. Gives the screen.
+    Private Function StockSupplier(ByVal code As String, ByVal range As String, ByVal supplierName As String, ByVal suppCode As String, ByVal suppDesc As String, Optional ByVal retail As String = Nothing, Optional ByVal commercial As String = Nothing) As frmStockRecords
+        Dim f = FindItem(code)
+        Reveal(f.lvRanges)
+        s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
+        Assert.Empty(PickingRow(supplierName, Sub() f.btGetSuppliers.PerformClick()))
+        s.Boxes.Run(Sub() f.lvSupps.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = supplierName).Selected = True)
+        f.tbNewSuppCode.Text = suppCode
+        f.tbNewSuppDesc.Text = suppDesc
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        If retail IsNot Nothing Then
+            s.Boxes.Run(Sub() f.lvSupplierPrices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = suppCode).Selected = True)
+            Edit(f, f.lRetCost, retail)
+            Edit(f, f.lCommCost, commercial)
+        End If
+        Return f
+    End Function
+
+    ' The id of a range, by its name.
+    Private Function RangeId(ByVal name As String) As String
+        Return Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
+    End Function
+
+    ' A published stock item with one range, entered as a user does: its stock type (Stock Types, code
+    ' typeCode, "Type of" the item), its range (Ranges) and a location "BIN" and the code (Locations);
+    ' then Stock Records adds the code, describes it ("code item"), picks its type, publishes it, adds
+    ' the range (which writes its costing and levels rows: maximum 1, minimum 0) and gives the range a
+    ' list price of 20. Gives the item's stock id.
+    Private Function StockItemWithARange(ByVal typeCode As Integer, ByVal code As String, ByVal range As String) As Integer
+        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        t.txtCode.Text = CStr(typeCode)
+        t.txtDesc.Text = "Type of " & code
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        r.txtRangeName.Text = range
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        Dim l = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        l.tbBase.Text = "BIN" & code
+        l.tbRow.Text = "1"
+        l.tbRack.Text = "A"
+        l.tbBay.Text = "1"
+        Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
+        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(Click(f.btEdit))
+        f.tbNewItem.Text = code
+        Assert.Equal(2, Click(f.btAddNewItem).Count)
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Edit(f, f.lShortDesc, code & " item")
+        Edit(f, f.lLongDesc, code & " item")
+        Reveal(f.lStockType)
+        Assert.Empty(PickingRow("Type of " & code, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Reveal(f.cPub)
+        If Not f.cPub.Checked Then s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
+        s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
+        Edit(f, f.lLpInR, "20")
+        Return CInt(Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
+    End Function
+
+    ' A click on a Stock Records field that opens its edit box, the value typed and Enter pressed.
+    Private Sub Edit(ByVal f As frmStockRecords, ByVal field As Label, ByVal value As String)
+        Reveal(field)
+        s.Boxes.Run(Sub() Invoke(field, "OnClick", EventArgs.Empty))
+        Assert.True(f.EditBox.Visible, field.Name & " opens no edit box")
+        f.EditBox.Text = value
+        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Equal(value, field.Text)
     End Sub
 
     ' A user's press of an editor's (first) button.
@@ -272,12 +335,12 @@ Public Class StockJobs
     ' a second time is refused.
     <Fact>
     Public Sub StockRecordsAddsALocationToAnItemsRange()
-        StockItemWithARange(7993000, "PANEL7", "Maple")
+        Dim id = StockItemWithARange(71, "PANEL7", "Maple")
         Dim f = FindItem("PANEL7")
         Reveal(f.lvRangeLevels)
         f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
         Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
-        Assert.Equal("7993005", Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", 7993000, 7993002))
+        Assert.Equal(Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
         Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
         Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
@@ -286,21 +349,21 @@ Public Class StockJobs
     ' supplier's code and description for it.
     <Fact>
     Public Sub StockRecordsAddsASupplierAndItsCodeToARange()
-        StockItemWithARange(7994000, "DRAWER8", "Beech")
-        Me.Supplier(7994010, "RUN", "Runner Supplies")
+        Dim id = StockItemWithARange(72, "DRAWER8", "Beech")
+        Dim supplierId = Supplier("RUN", "Runner Supplies")
         Dim f = FindItem("DRAWER8")
         Reveal(f.lvRanges)
         f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Beech").Selected = True
         Assert.Empty(PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         Dim tagged = f.lvSupps.Items.Cast(Of ListViewItem)().Single()
-        Assert.Equal({"Runner Supplies", "X", "7994010"}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
+        Assert.Equal({"Runner Supplies", "X", supplierId}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
         Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         tagged.Selected = True
         f.tbNewSuppCode.Text = "R-800"
         f.tbNewSuppDesc.Text = "Runner 800"
         Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
         Dim r = Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
-        Assert.Equal({"Runner 800", "7994010", "7994003"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+        Assert.Equal({"Runner 800", supplierId, Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
     ' Stock Records' Structure tab: a new item's structure takes its sizes through the edit box, each
@@ -327,17 +390,30 @@ Public Class StockJobs
     ' whose range costs 8 make the item's colour cost 16, on average costing.
     <Fact>
     Public Sub StockRecordsCostsAnItemFromItsParts()
-        StockItemWithARange(7995000, "UNIT9", "Ash")
-        StockItemWithARange(7995100, "HINGE9", "Steel")
-        ' two of the part on the item's bill of materials (BOM tab) and a colour of the item (Colours tab)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, 2, 0)", 7995007, 7995000, 7995100)
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE, cAVAILBY, cAVAILDATE, cADDBY, cADDDATE) VALUES (?, ?, ?, ?, ?, 'True', ?, ?, ?, ?)",
-            7995009, "Sage", "SAG", "Sage", -1, s.Main.UserId, Today.ToString("MM/dd/yyyy"), s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID, sCOST, sCOSTTYPE) VALUES (?, ?, ?, 0, '')", 7995008, 7995009, 7995000)
+        Dim id = StockItemWithARange(77, "UNIT9", "Ash")
+        Dim part = StockItemWithARange(78, "HINGE5", "Steel")
+        ' the part's range costs 8 (no screen shows a way to enter a range's cost price: Stock Records
+        ' hides its Lift Cost and Copy Cost buttons)
+        Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
+        ' a colour (Colours), given to the item on its Colours tab; two of the part on its BOM tab
+        Dim c = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        c.tbColourName.Text = "Sage"
+        c.tbCode.Text = "SAG"
+        c.tbDescription.Text = "Sage"
+        c.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() c.btAdd.PerformClick()))
         Dim f = FindItem("UNIT9")
+        Assert.Empty(PickingRow("Sage", Sub() Click(f.btAddColourSelection)))
+        Reveal(f.tbAddCode)
+        f.tbAddCode.Text = "HINGE5"
+        f.tbQTY.Text = "2"
+        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        f.cbHand.SelectedItem = "Unhanded"
+        Assert.Empty(Click(f.btAddSubFromCode))
+        Assert.Equal("2", Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
         Assert.Empty(Click(f.btCostCurrent))
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
-        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 7995008)
+        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
@@ -347,7 +423,7 @@ Public Class StockJobs
     ' every location.
     <Fact>
     Public Sub StockBookInOutMovesTheLevels()
-        StockItemWithARange(7920000, "SHELF1", "Classic")
+        Dim id = StockItemWithARange(73, "SHELF1", "Classic")
         Dim f = BookIn("SHELF1", "BINSHELF1", 5)
         Assert.Equal("Classic", CStr(f.gvRangeCol.GetRowCellValue(f.gvRangeCol.FocusedRowHandle, "Range")))
         Assert.Equal("5", f.txtCurr.Text)
@@ -362,9 +438,9 @@ Public Class StockJobs
         f.txtQty.Value = -2
         Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7920000))
+        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
         Assert.Equal({"BOOK IN 5: current 0 -> 5, on order 0 -> 0, unallocated 0 -> 0",
-                      "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(7920000))
+                      "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(id))
     End Sub
 
     ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
@@ -390,7 +466,7 @@ Public Class StockJobs
     ' current level now hold 7, and the move is logged as 8 before and 7 after.
     <Fact>
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
-        StockItemWithARange(7950000, "PLINTH1", "Plain")
+        Dim id = StockItemWithARange(74, "PLINTH1", "Plain")
         BookIn("PLINTH1", "BINPLINTH1", 8)
         Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
@@ -411,16 +487,17 @@ Public Class StockJobs
         Assert.Equal(8, CInt(row.Cells("Expected").Value))
         row.Cells(7).Value = 7
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, s.Saying(Sub() f.btUpdate.PerformClick()))
-        Assert.Equal("7", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", 7950000))
-        Assert.Equal("7", Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7950004))
-        Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(7950000).Last())
+        Assert.Equal("7", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
+        Assert.Equal("7", Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+        Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(id).Last())
     End Sub
 
     ' Stock Export writes the published items with their price in each range of the ticked
     ' catalogues to the file a user names; with no catalogue ticked it asks for one.
     <Fact>
     Public Sub StockExportWritesTheItemsToAFile()
-        StockItemWithARange(7960000, "WORKTOP1", "Country")
+        StockItemWithARange(75, "WORKTOP1", "Country")
+        Dim country = "Country (" & RangeId("Country") & ")"
         Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
         Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
         notRequired.Checked = False
@@ -435,8 +512,8 @@ Public Class StockJobs
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
         Dim lines = IO.File.ReadAllLines(file)
         Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
-        Assert.Contains("Country (7960002),", lines(0))
-        Dim col = lines(0).Split(","c).ToList().IndexOf("Country (7960002)")
+        Assert.Contains(country & ",", lines(0))
+        Dim col = lines(0).Split(","c).ToList().IndexOf(country)
         Dim item = lines.Single(Function(l) l.StartsWith("WORKTOP1,")).Split(","c)
         Assert.Equal({"WORKTOP1", "WORKTOP1 item", "Type of WORKTOP1"}, item.Take(3))
         Assert.Equal("20", item(col))
@@ -448,10 +525,17 @@ Public Class StockJobs
     ' not exist is skipped.
     <Fact>
     Public Sub SupplierStockImportAddsTheFilesItems()
-        ' the supplier and range as Suppliers and Ranges write them, and a stock type
-        Supplier(7970001, "IMP01", "Import Supplies")
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE, rCATTYPE) VALUES (?, ?, ?, 'True', 1)", 7970002, "Import Shaker", "ISK")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, sCOSTTYPE) VALUES (?, ?, ?, '')", 7970003, "97", "Doors")
+        ' the supplier, range and stock type, entered through Suppliers, Ranges and Stock Types
+        Dim supplierId = Supplier("IMP01", "Import Supplies")
+        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        r.txtRangeName.Text = "Import Shaker"
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        t.txtCode.Text = "97"
+        t.txtDesc.Text = "Doors"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
         Dim head = "Code,ShortDesc,LongDesc,ProdType,Publish,MadeIn,Tagged,InGuide,KBBType,List,RetCost,CommCost,SuppName,SuppCode,DefSupp,SuppProdCode,SuppProdDesc,MinOrdQty,PackSize,ReqQty,LeadTime,MaxLvl,MinLvl,Range,UseExpiry,ExpiryDate,UsePublish,PublishDate,"
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
@@ -467,8 +551,8 @@ Public Class StockJobs
         Assert.Contains("Codes Skipped: 1", said.Last())
         Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
         Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
-        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, 7970002))
-        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", 7970001))
+        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
+        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
         IO.File.Delete(file)
     End Sub
@@ -479,14 +563,15 @@ Public Class StockJobs
     ' order, and each receipt is logged with its quantity and the levels before and after it.
     <Fact>
     Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
-        StockItemWithARange(7980000, "HINGE9", "Standard")
-        ' the supplier as Suppliers writes it; the order of 6 as Purchasing leaves it (ordered, on order)
-        Supplier(7980010, "HGS", "Hinge Supplies")
+        Dim id = StockItemWithARange(81, "HINGE9", "Standard")
+        Dim costing = Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)
+        ' the supplier through Suppliers; the order of 6 as Purchasing leaves it (ordered, on order)
+        Dim supplierId = Supplier("HGS", "Hinge Supplies")
         Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            7980011, 6001, 7980010, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+            7980011, 6001, supplierId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
-            7980012, 6001, "HG-9", "Hinge 9", 7980003, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE SYSID = ?", 7980004)
+            7980012, 6001, "HG-9", "Hinge 9", costing, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE sSTOCKID = ?", id)
 
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
@@ -529,24 +614,23 @@ Public Class StockJobs
         Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
         Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
         Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
-        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE SYSID = ?", 7980004)
+        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal({"GOODS IN 4: current 0 -> 4, on order 6 -> 2, unallocated 0 -> 4",
-                      "GOODS IN 2: current 4 -> 6, on order 2 -> 0, unallocated 4 -> 6"}, Moves(7980000))
-        Assert.Equal("DN-77", Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", 7980000))
+                      "GOODS IN 2: current 4 -> 6, on order 2 -> 0, unallocated 4 -> 6"}, Moves(id))
+        Assert.Equal("DN-77", Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
     End Sub
 
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
     ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
     <Fact>
     Public Sub StockValuationsFollowTheLevel()
-        StockItemWithARange(7990000, "PANEL9", "Panel")
-        ' its supplier's prices (retail 10, commercial 6 for a pack of 1), as the Stock Records supplier tab writes them
-        Supplier(7990010, "PNL", "Panel Supplies")
-        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, 'True')", 7990011, 7990010, 7990002, 7990000)
-        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
-            7990012, 7990010, "P-9", "Panel 9", Today.ToString("MM/dd/yyyy"), 7990003)
-        Dim f = Session.Find(Of frmStockVals)(OpenFresh(Stock, "Stock Valuations"))
+        StockItemWithARange(79, "PANEL9", "Panel")
+        ' its supplier's prices (retail 10, commercial 6 for a pack of 1) on the Stock Records Ranges tab
+        Supplier("PNL", "Panel Supplies")
+        StockSupplier("PANEL9", "Panel", "Panel Supplies", "P-9", "Panel 9", "10", "6")
+        Dim page = OpenFresh(Stock, "Stock Valuations")
+        Dim f = Session.Find(Of frmStockVals)(page)
         f.txtStockSearch.Text = "PANEL9"
         Dim value = Function()
                         Assert.Empty(s.Saying(Sub() f.btnRefreshView.PerformClick()))
@@ -555,7 +639,8 @@ Public Class StockJobs
                         Return String.Join("|", {"RANGE", "Current (£)", "Info"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(0, c))))
                     End Function
         Assert.Equal("Panel|0|Current level zero.", value())
-        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 5, sUNALLOCATED = 5 WHERE SYSID = ?", 7990004)   ' as Book In/Out leaves it
+        BookIn("PANEL9", "BINPANEL9", 5)
+        s.Boxes.Run(Sub() s.Main.xtcMain.SelectedTabPage = page)   ' back to the valuations' tab
         Assert.Equal("Panel|40|", value())
         f.txtStockSearch.Text = "NOSUCH"
         Assert.Equal({"Can't find stock item NOSUCH"}, s.Saying(Sub() f.btnRefreshView.PerformClick()))
@@ -565,10 +650,10 @@ Public Class StockJobs
     ' order (its number and the supplier's reference).
     <Fact>
     Public Sub ExpectedDeliveriesShowTodaysOrders()
-        Supplier(7985010, "EXP", "Expected Supplies")
+        Dim supplierId = Supplier("EXP", "Expected Supplies")
         ' an ordered purchase order due today, as Purchasing leaves it
         Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            7985011, 6101, 7985010, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
+            7985011, 6101, supplierId, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
         Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
         Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
@@ -664,13 +749,12 @@ Public Class StockJobs
     ' range's list price.
     <Fact>
     Public Sub UpdateProductsUpdatesTheSuppliersPrices()
-        StockItemWithARange(7991000, "KNOB3", "Brass")
-        Supplier(7991010, "KNB", "Knob Supplies")
-        ' the supplier's code for the item, as the Stock Records supplier tab writes it
-        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sDATEOFCOST, sRANGECOSTID, sMINORDQTY, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, 10, 6, 0, ?, ?, 1, 1, 1)",
-            7991011, 7991010, "K-3", "Knob 3", Today.ToString("MM/dd/yyyy"), 7991003)
+        Dim id = StockItemWithARange(80, "KNOB3", "Brass")
+        Dim supplierId = Supplier("KNB", "Knob Supplies")
+        ' the supplier's code for the item (retail 10, commercial 6), on the Stock Records Ranges tab
+        StockSupplier("KNOB3", "Brass", "Knob Supplies", "K-3", "Knob 3", "10", "6")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
-        IO.File.WriteAllLines(file, {"0,7991010,Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
+        IO.File.WriteAllLines(file, {"0," & supplierId & ",Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
         Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
         WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
         Assert.Equal(file, f.tbFileName.Text)
@@ -684,9 +768,9 @@ Public Class StockJobs
         ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
         ' reads, ends the run with the program's "Problem with update", as it would on Windows)
         Assert.StartsWith("Problem with update", said.Last())
-        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE SYSID = ?", 7991011)
+        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "K-3")
         Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
-        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE SYSID = ?", 7991003))
+        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id))
         IO.File.Delete(file)
     End Sub
 
@@ -694,14 +778,20 @@ Public Class StockJobs
     ' in stock, a minimum of 5 and a maximum of 20 gets an M.R.P. order line of 18.
     <Fact>
     Public Sub MrpOrdersWhatIsBelowItsMinimum()
-        StockItemWithARange(7987000, "LEG4", "Chrome")
-        Sql("UPDATE s3STOCKRANGELEVELS SET sCURRENT = 2, sMIN = 5, sMAX = 20 WHERE SYSID = ?", 7987004)   ' as Stock Records' levels leave it
+        Dim id = StockItemWithARange(76, "LEG4", "Chrome")
+        ' its range's levels: a maximum of 20 and a minimum of 5 on the Stock Records Levels tab, 2 booked in
+        Dim f0 = FindItem("LEG4")
+        Reveal(f0.lvRangeLevels)
+        s.Boxes.Run(Sub() f0.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Chrome").Selected = True)
+        Edit(f0, f0.lrMax, "20")
+        Edit(f0, f0.lrMin, "5")
+        BookIn("LEG4", "BINLEG4", 2)
         Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
         Dim said = s.Saying(Sub() f.Button1.PerformClick())
-        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)
+        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
         Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
-        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000)))
-        Assert.Equal("7987002", Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", 7987000))
+        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", id)))
+        Assert.Equal(RangeId("Chrome"), Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", id))
         Assert.True(CBool(Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
         Assert.Equal("Complete", f.lbMRP.Text)
     End Sub
