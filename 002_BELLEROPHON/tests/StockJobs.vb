@@ -682,8 +682,21 @@ Public Class StockJobs
     ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
-        ' a customer type as Divisions/Customer Types writes it
-        Sql("INSERT INTO s3CUSTOMERTYPES (SYSID, CODE, DESCRIPTION, DISCOUNT, DIVISIONCODE, DIVISIONID) VALUES (?, ?, ?, 0, '', 0)", 7988001, "TRD", "Trade counter")
+        ' a division and a customer type of it, entered in System Options > Divisions/Customer Types
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
+        Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
+        types.txtDivName.Text = "Trade"
+        types.txtDivCode.Text = "TR"
+        Assert.Empty(s.Saying(Sub() types.btnAddNewDiv.PerformClick()))
+        types.txtCustName.Text = "Trade counter"
+        types.txtCustCode.Text = "TRD"
+        types.cboxCustDivision.SelectedItem = "Trade"
+        Assert.Empty(s.Saying(Sub() types.btnAddNewCust.PerformClick()))
         Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")

@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 
 ' The stored procedures of the program's database scripts, run as the program runs them: EXEC name with
 ' ? parameters on an OleDb adapter (Stock Take) and on an ADODB command (Goods In), EXEC name with its
@@ -19,24 +19,55 @@ Public Class StoredProcedures
         Return cmd.Execute()
     End Function
 
-    ' A cabinet (910100) of two made-in sides (910101, 500 x 400, cut from a 2000 x 1000 board 910103
-    ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (910102, 4 or 6 by
-    ' range); each part has its own bill-of-materials line, as the stock screens write them.
-    Private Sub Cabinet()
-        If CInt(Sql("SELECT COUNT(*) AS N FROM s3BILLOFMATERIALS WHERE bSTOCKID = ?", 910100).Fields("N").Value) > 0 Then Return
-        For Each d In {({910100, "CAB-1", "True"}), ({910101, "SIDE-1", "True"}), ({910102, "HINGE-1", "False"}), ({910103, "BOARD-OAK", "False"})}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", d(0), d(0), d(1), d(1), d(2))
+    ' A cabinet (CAB-1) of two made-in sides (SIDE-1, 500 x 400, cut from a 2000 x 1000 board BOARD-OAK
+    ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (HINGE-1, 4 or 6 by
+    ' range). The four items are added on Stock Records (the made-in ones ticked so) and the cabinet's
+    ' bill of materials keyed on its BOM tab, so that each part keeps the line of itself that a new
+    ' item gets and the cabinet's own line gives way to its parts. Gives the cabinet's stock id.
+    Private Function Cabinet() As Integer
+        Dim id = Function(code As String) CInt(Sql("SELECT sSTOCKID AS ID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Fields("ID").Value)
+        If CInt(Sql("SELECT COUNT(*) AS N FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB-1").Fields("N").Value) > 0 Then Return id("CAB-1")
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenBehindGate("Stock & M.R.P", "Stock Records"))
+        Reveal(f.btEdit)
+        s.Boxes.Run(Sub() f.btEdit.PerformClick())
+        For Each d In {({"CAB-1", True}), ({"SIDE-1", True}), ({"HINGE-1", False}), ({"BOARD-OAK", False})}
+            f.tbNewItem.Text = CStr(d(0))
+            s.Boxes.Run(Sub() f.btAddNewItem.PerformClick())
+            If CBool(d(1)) Then
+                Reveal(f.chkboxMadeIn)
+                s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.chkboxMadeIn, {EventArgs.Empty}))
+            End If
         Next
-        For Each b In {({910140, 910100, 910101, 2}), ({910141, 910100, 910102, 1}), ({910142, 910101, 910101, 1}), ({910143, 910102, 910102, 1})}
-            Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", b(0), b(1), b(2), b(3))
+        f.chkUnpublish.Checked = True   ' (new items are unpublished)
+        f.tbCode.Text = "CAB-1"
+        s.Boxes.Run(Sub() f.bCodeSearch.PerformClick())
+        Reveal(f.tbAddCode)
+        For Each part In {({"SIDE-1", "2"}), ({"HINGE-1", "1"})}
+            f.tbAddCode.Text = part(0)
+            f.tbQTY.Text = part(1)
+            s.Boxes.Run(Sub() GetType(ComboBox).GetMethod("OnDropDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.cbHand, {EventArgs.Empty}))
+            f.cbHand.SelectedItem = "Unhanded"
+            s.Boxes.Run(Sub() f.btAddSubFromCode.PerformClick())
         Next
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, 910101, 500, 400, 18, 910110)
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, 910103, 2000, 1000, 18, 910110)
-        Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, 910103)
-        For Each c In {({910170, 910103, 30}), ({910171, 910103, 50}), ({910172, 910102, 4}), ({910173, 910102, 6})}
+        Assert.Equal("CAB-1", f.lProductCode.Text)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, id("SIDE-1"), 500, 400, 18, 910110)
+        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, id("BOARD-OAK"), 2000, 1000, 18, 910110)
+        Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, id("BOARD-OAK"))
+        For Each c In {({910170, id("BOARD-OAK"), 30}), ({910171, id("BOARD-OAK"), 50}), ({910172, id("HINGE-1"), 4}), ({910173, id("HINGE-1"), 6})}
             Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
         Next
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, 910100)
+        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, id("CAB-1"))
+        Return id("CAB-1")
+    End Function
+
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Private Shared Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
     End Sub
 
     ' Stock Take lists what each location holds (EXEC s3GETSTOCKTAKE ?, ?), publishes it as a take and
@@ -106,12 +137,12 @@ Public Class StoredProcedures
     ' (exec [agGETRANGE...] part): average, best or worst.
     <Fact>
     Public Sub CostingAddsThePartsCostsByColour()
-        Cabinet()
+        Dim cabinet = Me.Cabinet()
         ' (the Stock Records screen that holds this costing does not open here once a stock item exists:
         ' frmStockRecords.UpdateUserInfo closes a closed recordset; so its form is made as the screen makes it)
         Dim f As New frmStockRecords With {.myDad = s.Main, .myMum = s.Main}
         Dim cost = Function(type As String) As Double
-                       s.Boxes.Run(Sub() f.getCosting2("910100", type))
+                       s.Boxes.Run(Sub() f.getCosting2(CStr(cabinet), type))
                        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
                        Assert.Equal(type, CStr(r.Fields("sCOSTTYPE").Value))
                        Return CDbl(r.Fields("sCOST").Value)
