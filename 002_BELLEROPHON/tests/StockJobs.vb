@@ -88,6 +88,60 @@ Public Class StockJobs
         Return f
     End Function
 
+    ' A purchase order of qty of an item (found by our code; the supplier's code for it entered on Stock
+    ' Records), keyed in Purchasing > New/Amend PO's to the supplier with the supplier's reference and
+    ' tomorrow as the date wanted (it refuses a time already past), then ordered as My PO's Order marks an order, its lines and the range's
+    ' stock on order (ordering needs a printer, a mail server or a fax, which this machine has none
+    ' of). What the screen needs of its buyer (purchasing power on the staff record, an accounting
+    ' period, an account code the user may use) is written as the Finance tests write it, no screen
+    ' here entering it. Gives the order's number.
+    Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
+        If Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
+            Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
+            Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+            Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
+            Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
+            Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
+        End If
+        If Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
+            ' the customer the order is for, as Customers' Save New writes one and its head office
+            ' (Help Desk > Customers wants a credit code, a manager and an outlet, which no screen of
+            ' this edition enters)
+            Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, 'True', (SELECT MIN(SYSID) FROM s3CUSTOMERTYPES), ?, ?, ?, ?)",
+                7984010, 7984010, "Stock Room", "ACC7984010", s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
+            Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, ADDRESS1, POSTCODE, INVOICE, DELIVERY, HEADOFFICE, ADDRESS2, ADDRESS3, ADDRESS4, ADDRESS5, TELNO, FAX, MOBILE, EMAIL, WEBSITE, CONTACTTITLE, CONTACTFORENAME, CONTACTSURNAME) " &
+                "VALUES (?, ?, ?, ?, 'Y', 'Y', 'Y', '', '', '', '', '', '', '', '', '', '', '', '')", 7984011, 7984010, "1 Mill Lane", "AB1 2CD")
+        End If
+        Dim staffId = Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
+        Dim no As String = Nothing
+        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
+        Try
+            Dim menu = Session.Find(Of myPurchasingMenu)(OpenFresh("Finance", "Purchasing"))
+            s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
+            Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
+            f.cboxSuppName.SelectedItem = supplierName
+            f.cboxCustName.SelectedItem = "Stock Room"
+            f.txtCode.Text = code
+            f.txtQty.Text = CStr(qty)
+            f.txtCostCentre.Text = "GEN"
+            f.txtAccCode.Text = "4000"
+            f.cboxEmpName.SelectedIndex = 0
+            Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+            f.txtSuppRef.Text = suppRef
+            f.chkReqDelDate.Checked = True
+            f.dtpReqDelDate.Value = Today.AddDays(1)
+            Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
+            no = Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
+            Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
+        Finally
+            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+        End Try
+        Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
+        Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
+        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
+        Return no
+    End Function
+
     ' The id of a range, by its name.
     Private Function RangeId(ByVal name As String) As String
         Return Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
@@ -564,14 +618,11 @@ Public Class StockJobs
     <Fact>
     Public Sub GoodsInBooksADeliveryAgainstAPurchaseOrder()
         Dim id = StockItemWithARange(81, "HINGE9", "Standard")
-        Dim costing = Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)
-        ' the supplier through Suppliers; the order of 6 as Purchasing leaves it (ordered, on order)
-        Dim supplierId = Supplier("HGS", "Hinge Supplies")
-        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pORDERED, pORDEREDBY, pORDEREDDATETIME, pDATE, pSTATUS) VALUES (?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            7980011, 6001, supplierId, s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTOCKCRANGECOSTID, pCOLLATED, pPACKSIZE, pSTATUS, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, 6, 0, ?, 'False', 1, 'ORD', '', ?, ?)",
-            7980012, 6001, "HG-9", "Hinge 9", costing, s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = 6 WHERE sSTOCKID = ?", id)
+        ' the supplier (Suppliers) and its code for the item (Stock Records); an order of 6 (Purchasing)
+        Supplier("HGS", "Hinge Supplies")
+        StockSupplier("HINGE9", "Standard", "Hinge Supplies", "HG-9", "Hinge 9", "3", "2")
+        Dim po = PurchaseOrder("Hinge Supplies", "HINGE9", 6, "HGS-6")
+        Dim line = Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
 
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
@@ -585,11 +636,11 @@ Public Class StockJobs
         Dim note = f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "DN-77")
         s.Boxes.Run(Sub() note.Selected = True)
         Assert.Equal("Hinge Supplies", f.tbSup.Text)
-        f.tbRelPo.Text = "6001"
+        f.tbRelPo.Text = po
         s.Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, s.Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
-        Assert.Equal("7980011", Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+        Assert.Equal(Scalar("SELECT SYSID FROM s3POMAIN WHERE pPONO = ?", po), Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -602,8 +653,8 @@ Public Class StockJobs
         Dim no As New MessageBoxes(2)   ' no labels printed
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?"}, no.Said)
-        Assert.Equal("MIS", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
-        Assert.Equal("ORD", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
+        Assert.Equal("MIS", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("ORD", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
         s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
         Assert.Equal("2", f.tbReq.Text)
         f.tbQTYREC.Text = "2"
@@ -611,9 +662,9 @@ Public Class StockJobs
         no = New MessageBoxes(2)
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
-        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", 7980012)))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", 7980012))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE SYSID = ?", 7980011))
+        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", line)))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
         Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal({"GOODS IN 4: current 0 -> 4, on order 6 -> 2, unallocated 0 -> 4",
@@ -646,19 +697,21 @@ Public Class StockJobs
         Assert.Equal({"Can't find stock item NOSUCH"}, s.Saying(Sub() f.btnRefreshView.PerformClick()))
     End Sub
 
-    ' Expected/Overdue Deliveries shows, on the day a purchase order is due, its supplier with the
-    ' order (its number and the supplier's reference).
+    ' Expected/Overdue Deliveries shows, on the day a purchase order is wanted (tomorrow), its
+    ' supplier with the order (its number and the supplier's reference).
     <Fact>
-    Public Sub ExpectedDeliveriesShowTodaysOrders()
-        Dim supplierId = Supplier("EXP", "Expected Supplies")
-        ' an ordered purchase order due today, as Purchasing leaves it
-        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME, pSUPPREF, pORDERED, pORDEREDBY, pDATE, pREQDELDATE, pSTATUS) VALUES (?, ?, ?, ?, 'Y', ?, ?, ?, 'ORD')",
-            7985011, 6101, supplierId, "REF-A", s.Main.UserId, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pSTATUS, pEXPDELDATE) VALUES (?, ?, ?, ?, 3, 0, 'ORD', ?)", 7985012, 6101, "EX-1", "Bracket", Today.ToString("MM/dd/yyyy"))
+    Public Sub ExpectedDeliveriesShowAnOrderOnItsDay()
+        ' an item, its supplier and the supplier's code for it; an ordered purchase order
+        StockItemWithARange(82, "BRACKET1", "Bracket")
+        Supplier("EXP", "Expected Supplies")
+        StockSupplier("BRACKET1", "Bracket", "Expected Supplies", "EX-1", "Bracket", "1", "1")
+        Dim po = PurchaseOrder("Expected Supplies", "BRACKET1", 3, "REF-A")
         Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
-        Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(Date.Today.DayOfWeek) + 6) Mod 7)
+        Dim wanted = Today.AddDays(1)
+        If wanted.DayOfWeek = DayOfWeek.Monday Then s.Boxes.Run(Sub() f.btnForward.PerformClick())   ' (next week's)
+        Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(wanted.DayOfWeek) + 6) Mod 7)
         Dim supplierNode = day.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Expected Supplies")
-        Assert.Equal({"6101 - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Assert.Equal({po & " - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
     End Sub
 
     ' Route Maintenance adds a route type to the default machine group and lists it; a route type
