@@ -1,4 +1,4 @@
-﻿Imports System.Reflection
+Imports System.Reflection
 Imports DevExpress.XtraNavBar
 
 ' Jobs of the Stock & M.R.P and Goods In groups (see ../shared/notes/jobs.md), each opened behind the
@@ -90,11 +90,11 @@ Public Class StockJobs
 
     ' A purchase order of qty of an item (found by our code; the supplier's code for it entered on Stock
     ' Records), keyed in Purchasing > New/Amend PO's to the supplier with the supplier's reference and
-    ' tomorrow as the date wanted (it refuses a time already past), then ordered as My PO's Order marks an order, its lines and the range's
-    ' stock on order (ordering needs a printer, a mail server or a fax, which this machine has none
-    ' of). What the screen needs of its buyer (purchasing power on the staff record, an accounting
-    ' period, an account code the user may use) is written as the Finance tests write it, no screen
-    ' here entering it. Gives the order's number.
+    ' tomorrow as the date wanted (it refuses a time already past), then ordered as My PO's Order marks
+    ' an order, its lines and the range's stock on order (ordering needs a printer, a mail server or a
+    ' fax, which this machine has none of). What the screen needs of its buyer (purchasing power on the
+    ' staff record, an accounting period, an account code the user may use) is written as the Finance
+    ' tests write it, no screen here entering it. Gives the order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
         If Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
             Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")

@@ -1,4 +1,4 @@
-﻿Imports System.Reflection
+Imports System.Reflection
 
 ' The stored procedures of the program's database scripts, run as the program runs them: EXEC name with
 ' ? parameters on an OleDb adapter (Stock Take) and on an ADODB command (Goods In), EXEC name with its
