@@ -104,13 +104,37 @@ Public Class StockJobs
             Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
         End If
         If Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
-            ' the customer the order is for, as Customers' Save New writes one and its head office
-            ' (Help Desk > Customers wants a credit code, a manager and an outlet, which no screen of
-            ' this edition enters)
-            Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO, VATABLE, TYPE, ADDEDBY, LASTUPDBY, ADATETIME, LDATETIME) VALUES (?, ?, ?, ?, 'True', (SELECT MIN(SYSID) FROM s3CUSTOMERTYPES), ?, ?, ?, ?)",
-                7984010, 7984010, "Stock Room", "ACC7984010", s.Main.UserId, s.Main.UserId, Now.ToString("MM/dd/yyyy HH:mm"), Now.ToString("MM/dd/yyyy HH:mm"))
-            Sql("INSERT INTO s3CUSTOMERADDRESSES (SYSID, CUSTOMERID, ADDRESS1, POSTCODE, INVOICE, DELIVERY, HEADOFFICE, ADDRESS2, ADDRESS3, ADDRESS4, ADDRESS5, TELNO, FAX, MOBILE, EMAIL, WEBSITE, CONTACTTITLE, CONTACTFORENAME, CONTACTSURNAME) " &
-                "VALUES (?, ?, ?, ?, 'Y', 'Y', 'Y', '', '', '', '', '', '', '', '', '', '', '', '')", 7984011, 7984010, "1 Mill Lane", "AB1 2CD")
+            ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
+            ' item of each list, Save New), with what its lists need entered on System Options: a sales
+            ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
+            Dim m = SysMenu()
+            If Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
+                s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+                Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+                outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
+                outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
+                outlets.txtAdd1.Text = "1 Mill Lane" : outlets.txtTelNo.Text = "0123"
+                s.Boxes.Run(Sub() Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
+            End If
+            s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
+            Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
+            For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+                Dim v = lookups.GridViewTables
+                v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Table")) = row(0))
+                s.Boxes.Run(Sub() Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
+                lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
+                s.Boxes.Run(Sub() Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
+            Next
+            Dim c = Session.Find(Of frmCusts)(OpenFresh("Help Desk", "Customers"))
+            s.Boxes.Run(Sub() c.btnNew.PerformClick())
+            c.txtCustName.Text = "Stock Room"
+            c.txtCreditLimit.Text = "1000"
+            c.txtAdd1.Text = "1 Mill Lane" : c.txtAdd2.Text = "Town" : c.txtAdd3.Text = "County" : c.txtAdd4.Text = "Region"
+            c.txtPostCode.Text = "AB1 2CD" : c.txtTelno.Text = "0123456" : c.txtContactF.Text = "Ann" : c.txtContactS.Text = "Smith"
+            For Each b In {c.cboxCredCode, c.cboxStatus, c.cboxOutlet, c.cboxManagerCode, c.cboxTitle, c.cboxCustType}
+                b.SelectedIndex = 0
+            Next
+            Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
         End If
         Dim staffId = Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
         Dim no As String = Nothing
@@ -140,6 +164,15 @@ Public Class StockJobs
         Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
         Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
         Return no
+    End Function
+
+    ' System Options, opened afresh from its button.
+    Private Function SysMenu() As mySysMenu
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
 
     ' The id of a range, by its name.
@@ -736,11 +769,7 @@ Public Class StockJobs
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
         ' a division and a customer type of it, entered in System Options > Divisions/Customer Types
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        Dim m = SysMenu()
         s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
         Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
         types.txtDivName.Text = "Trade"
