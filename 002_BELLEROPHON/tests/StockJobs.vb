@@ -90,11 +90,12 @@ Public Class StockJobs
 
     ' A purchase order of qty of an item (found by our code; the supplier's code for it entered on Stock
     ' Records), keyed in Purchasing > New/Amend PO's to the supplier with the supplier's reference and
-    ' tomorrow as the date wanted (it refuses a time already past), then ordered as My PO's Order marks
-    ' an order, its lines and the range's stock on order (ordering needs a printer, a mail server or a
-    ' fax, which this machine has none of). What the screen needs of its buyer (purchasing power on the
-    ' staff record, an accounting period, an account code the user may use) is written as the Finance
-    ' tests write it, no screen here entering it. Gives the order's number.
+    ' tomorrow as the date wanted (it refuses a time already past), authorised (Purchase Management,
+    ' Authorise PO's), then ordered as My PO's Order marks an order, its lines and the range's stock on
+    ' order (ordering needs a printer, a mail server or a fax, which this machine has none of). What
+    ' the screen needs of its buyer (purchasing power on the staff record, an accounting period, an
+    ' account code the user may use) is written as the Finance tests write it, no screen here entering
+    ' it. Gives the order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
         If Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
             Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
@@ -157,6 +158,28 @@ Public Class StockJobs
             Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
             no = Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
             Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
+            ' authorised: the buyer made an authoriser in Purchase Management (once), then Authorise
+            ' PO's, in edit mode (two letters of the password), authorises the order's line
+            s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
+            Dim pm = Session.Find(Of frmPOManage)(menu.xtcPurchasing.SelectedTabPage)
+            s.Boxes.Run(Sub() pm.btnRefresh.PerformClick())
+            Dim user = s.Main.UserId.ToString()
+            If Enumerable.Range(0, pm.gvAuthUsers.RowCount).All(Function(i) CStr(pm.gvAuthUsers.GetRowCellValue(i, "USERID")) <> user) Then
+                s.Boxes.Run(Sub() pm.gvStaff.FocusedRowHandle = Enumerable.Range(0, pm.gvStaff.RowCount).Single(Function(i) CStr(pm.gvStaff.GetRowCellValue(i, "USERID")) = user))
+                Assert.Equal({"Add this staff member as an authorisation user?"}, s.Saying(Sub() pm.btnAddAuth.PerformClick()))
+            End If
+            s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
+            Dim a = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
+            Dim order = a.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = no)
+            Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
+            s.Boxes.Run(Sub() order.Selected = True)
+            Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
+            a.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter1.Text), 1)
+            a.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter2.Text), 1)
+            Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
+            s.Boxes.Run(Sub() a.lviewItems.Items(0).Checked = True)
+            Assert.Empty(s.Saying(Sub() a.rbAuth.Checked = True))
+            Assert.Equal("Y", Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
         Finally
             Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
         End Try
