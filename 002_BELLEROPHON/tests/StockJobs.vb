@@ -227,7 +227,7 @@ Public Class StockJobs
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
         Assert.Empty(Click(f.btEdit))
         f.tbNewItem.Text = code
-        Assert.Equal(2, Click(f.btAddNewItem).Count)
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
         f.tbCode.Text = code
         Assert.Empty(Click(f.bCodeSearch))
         Edit(f, f.lShortDesc, code & " item")
