@@ -23,22 +23,28 @@ Public Class ManufacturingJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        For Each t In {New Object() {900321, "1", "Units"}, New Object() {900324, "2", "Panels"}, New Object() {900325, "3", "Doors"}}
-            Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", t(0), t(1), t(2), "True")
+        ' (reference data no screen enters: an order handing, which Stock Records' bill of materials asks for)
+        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 900300, "U", "Undrilled")
+        Dim t = Session.Find(Of frmStockTypes)(Open("Stock Types", group:="Stock & M.R.P"))
+        For Each type In {New With {.Code = "1", .Desc = "Units"}, New With {.Code = "2", .Desc = "Panels"}, New With {.Code = "3", .Desc = "Doors"}}
+            t.txtCode.Text = type.Code
+            t.txtDesc.Text = type.Desc
+            t.chkboxIncInCap.Checked = True
+            Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
         Next
         Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900315, "Classic", "CLS", "True")
-        Item(900331, "BU600", "Base unit 600", "Base unit 600mm", 900321)
-        Item(900801, "PN600", "Panel 600", "Panel 600", 900324, 600, 720)
-        Item(900802, "DR600", "Door 600", "Door 600", 900325, 597, 715)
-        Item(900803, "SH500", "Shelf 500", "Shelf 500", 900324, 500, 280)
-        Item(900804, "TU500", "Tall unit 500", "Tall unit 500", 900321)
-        Bom(900331, 900801, 2)
-        Bom(900331, 900802, 1)
-        Bom(900804, 900803, 3)
-        For Each o In {New Object() {900341, "1", "LEG-1", 14, 900331, 2}, New Object() {900342, "2", "LEG-2", 14, 900331, 2},
-                       New Object() {900343, "1", "LEG-3", 14, 900331, 2}, New Object() {900344, "1", "LEG-4", -1, 900804, 1}}
+        Item("BU600", "Base unit 600", "Base unit 600mm", "Units")
+        Item("PN600", "Panel 600", "Panel 600", "Panels", 600, 720)
+        Item("DR600", "Door 600", "Door 600", "Doors", 597, 715)
+        Item("SH500", "Shelf 500", "Shelf 500", "Panels", 500, 280)
+        Item("TU500", "Tall unit 500", "Tall unit 500", "Units")
+        Bom("BU600", "PN600", 2)
+        Bom("BU600", "DR600", 1)
+        Bom("TU500", "SH500", 3)
+        For Each o In {New Object() {900341, "1", "LEG-1", 14, Id("BU600"), 2}, New Object() {900342, "2", "LEG-2", 14, Id("BU600"), 2},
+                       New Object() {900343, "1", "LEG-3", 14, Id("BU600"), 2}, New Object() {900344, "1", "LEG-4", -1, Id("TU500"), 1}}
             Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, 900315, 0))
         Next
 
@@ -78,23 +84,115 @@ Public Class ManufacturingJobs
         panelBatch = ExplodeAndSend(900344, "Panel Saw")
     End Sub
 
-    ' A stock item as Stock Records writes it: its description, and its own row in its bill of
-    ' materials; a part (given its sizes) also its structure, in the standard material, and its
-    ' White colour and levels.
-    Private Sub Item(ByVal id As Integer, ByVal code As String, ByVal shortDesc As String, ByVal desc As String, ByVal type As Integer, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", id, id, code, shortDesc, desc, type, "True")
-        Bom(id, id, 1)
+    ' The stock ids Stock Records gave the items made, by code.
+    Private Shared ids As New Dictionary(Of String, Integer)
+    Private Shared Function Id(ByVal code As String) As Integer
+        Return ids(code)
+    End Function
+
+    ' A stock item added in Stock Records (edit mode), as a user does: the new code added, its short
+    ' and long descriptions, its stock type and (unless told not) made in; a part (given its sizes)
+    ' also its structure's sizes, its material (the standard one, or the one named), its colour
+    ' (White, or none) and the route stage named, if any.
+    Private Sub Item(ByVal code As String, ByVal shortDesc As String, ByVal desc As String, ByVal type As String, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0, Optional ByVal z As Integer = 18,
+                     Optional ByVal material As String = "STANDARD", Optional ByVal colour As String = "Gloss White", Optional ByVal route As String = Nothing, Optional ByVal madeIn As Boolean = True)
+        Dim f = StockRecords()
+        f.tbNewItem.Text = code
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(code, f.lProductCode.Text)
+        ids(code) = CInt(Rows("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Single())
+        Dim edit = Sub(box As Label, value As String)
+                       Reveal(box)
+                       s.Boxes.Run(Sub() Invoke(box, "OnClick", EventArgs.Empty))
+                       f.EditBox.Text = value
+                       s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                   End Sub
+        edit(f.lShortDesc, shortDesc)
+        edit(f.lLongDesc, desc)
+        Reveal(f.lStockType)
+        Assert.Empty(PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Reveal(f.chkboxMadeIn)
+        If madeIn Then s.Boxes.Run(Sub() Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
         If x = 0 Then Return
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", id, id, x, y, 18, 1)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", id + 10, id, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, 0, 0, 0, 0, 0)", id + 20, id, id + 10)
+        For Each size In {New With {.Box = f.lXd, .Value = x}, New With {.Box = f.lyd, .Value = y}, New With {.Box = f.lzd, .Value = z}}
+            edit(size.Box, size.Value.ToString)
+        Next
+        Reveal(f.lMatType)
+        Assert.Empty(PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
+        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
+        If route Is Nothing Then Return
+        Reveal(f.lvRouteChoices)
+        f.lvRouteChoices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = route).Checked = True
+        Assert.Empty(Click(f.btnAddChkChoices))
     End Sub
 
-    ' A row of a bill of materials, as Stock Records writes it.
-    Private Sub Bom(ByVal parent As Integer, ByVal child As Integer, ByVal qty As Integer)
-        bomRow += 1
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, ?, 0)", bomRow, parent, child, qty)
+    ' A part added to a unit's bill of materials in Stock Records (its BOM tab: the part's code, the
+    ' quantity and the handing).
+    Private Sub Bom(ByVal unit As String, ByVal part As String, ByVal qty As Integer)
+        Dim f = StockRecords()
+        f.tbCode.Text = unit
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(unit, f.lProductCode.Text)
+        Reveal(f.tbAddCode)
+        f.tbAddCode.Text = part
+        f.tbQTY.Text = qty.ToString
+        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        f.cbHand.SelectedIndex = 0
+        Assert.Empty(Click(f.btAddSubFromCode))
     End Sub
+
+    ' Stock Records in edit mode (opened once, then kept).
+    Private Function StockRecords() As frmStockRecords
+        Dim page = s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().FirstOrDefault(Function(p) p.Text = "Stock Records")
+        If page IsNot Nothing Then Return Session.Find(Of frmStockRecords)(page)
+        Dim f = Session.Find(Of frmStockRecords)(Open("Stock Records", group:="Stock & M.R.P"))
+        Assert.Empty(Click(f.btEdit))
+        f.chkUnpublish.Checked = True   ' (the search finds unpublished items too)
+        Return f
+    End Function
+
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Private Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
+    End Sub
+
+    ' Clicks a button as a user does, once it is in view.
+    Private Function Click(ByVal b As Button) As List(Of String)
+        Reveal(b)
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
+        Return s.Saying(Sub() b.PerformClick())
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
+    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
 
     ' A live order of one line, in White (and a range, where one is given), as Sales Orders writes
     ' it, due in the days given.
@@ -170,11 +268,13 @@ Public Class ManufacturingJobs
         Return l
     End Function
 
-    ' Clicks a Manufacturing link afresh (its tab, if open, is closed first).
-    Private Function Open(ByVal item As String, Optional ByVal tab As String = Nothing) As DevExpress.XtraTab.XtraTabPage
+    ' Clicks a Manufacturing link (or one of the group named, behind the gate) afresh (its tab, if open, is
+    ' closed first).
+    Private Function Open(ByVal item As String, Optional ByVal tab As String = Nothing, Optional ByVal group As String = Nothing) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = If(tab, item)).ToList()
             p.Dispose()
         Next
+        If group IsNot Nothing Then Return s.OpenBehindGate(group, item)
         Dim link = s.Main.nbManufacturing.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
         Dim click = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() click.Invoke(s.Main.nbcMain, {link}))
@@ -378,7 +478,7 @@ Public Class ManufacturingJobs
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged)
         Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900311, 900801, 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
+            900311, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
         Assert.Equal("White", f.lvMissing.Items(0).Text)
@@ -418,30 +518,28 @@ Public Class ManufacturingJobs
     ' routed); a second add finds none new.
     <Fact>
     Public Sub VeneersAddsTheOrdersVeneeredPanelsSpecialsAndSprayedParts()
-        ' The machine group's route stages (as Routes adds them); a veneered panel, an end panel
-        ' routed to special shaping, a door routed to the spray shop and a unit made of both (as
-        ' Stock Records and its bill of materials keep them); then a live internal order in Oak due
-        ' tomorrow of the panel and the unit (internal and in Oak, so that the other jobs' lists stay
-        ' as they are).
-        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900521, "Special shaping", "SPL", 5, 900201)
-        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900522, "Spray shop", "SSHOP", 8, 900201)
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
-        For Each p In {New Object() {900531, "P720VA", "Veneered panel 720", 18, 720, 560}, New Object() {900532, "EP720", "End panel 720", 18, 720, 580},
-                       New Object() {900533, "DF500", "Door sprayed 500", 500, 715, 18}, New Object() {900534, "DU600", "Dresser unit 600", 600, 720, 560}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(2), 900321, "True")
-            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), p(5), 1)
-            Bom(CInt(p(0)), CInt(p(0)), 1)
+        ' Two route stages of the machine group added in Routes; a veneered panel, an end panel
+        ' routed to special shaping, a door routed to the spray shop and a unit made of both, added in
+        ' Stock Records; then a live internal order in Oak due tomorrow of the panel and the unit
+        ' (internal and in Oak, so that the other jobs' lists stay as they are).
+        Dim r = Session.Find(Of frmAddRoute)(Open("Routes", group:="Stock & M.R.P"))
+        For Each stage In {({"Special shaping", "SPL", "5"}), ({"Spray shop", "SSHOP", "8"})}
+            r.tbRoute.Text = stage(0) : r.tbCode.Text = stage(1) : r.tbCost.Text = stage(2)
+            Assert.Empty(s.Saying(Sub() r.btAddColourSelection.PerformClick()))
         Next
-        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900535, 900532, 900521, Now.ToString("MM/dd/yyyy HH:mm:ss"))
-        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900536, 900533, 900522, Now.ToString("MM/dd/yyyy HH:mm:ss"))
-        Bom(900534, 900532, 1)
-        Bom(900534, 900533, 2)
+        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
+        Item("P720VA", "Veneered panel 720", "Veneered panel 720", "Units", 18, 720, 560, colour:=Nothing)
+        Item("EP720", "End panel 720", "End panel 720", "Units", 18, 720, 580, colour:=Nothing, route:="SPL")
+        Item("DF500", "Door sprayed 500", "Door sprayed 500", "Units", 500, 715, 18, colour:=Nothing, route:="SSHOP")
+        Item("DU600", "Dresser unit 600", "Dresser unit 600", "Units", 600, 720, 560, colour:=Nothing)
+        Bom("DU600", "EP720", 1)
+        Bom("DU600", "DF500", 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, 900531, 3, 900511)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, 900534, 1, 900511)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, 900511)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, 900511)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -452,7 +550,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Oak|P720VA|720|560|3"}, listed(f.lvVen, {2, 3, 4, 5, 6}))
         Assert.Equal({"EP720|End panel 720|Oak"}, listed(f.lvSpecials, {1, 2, 5}))
         Assert.Equal({"DF500|Door sprayed 500|Oak"}, listed(f.lvSpray, {1, 2, 5}))
-        Assert.Equal({"900542|VENEER|900531", "900543|SPECIALS|900532", "900543|SPRAYSHOP|900533"},
+        Assert.Equal({"900542|VENEER|" & Id("P720VA"), "900543|SPECIALS|" & Id("EP720"), "900543|SPRAYSHOP|" & Id("DF500")},
                      Rows("SELECT ORDLINEID, TYPE, PARTID FROM s3FOROUTES WHERE STATUS = 0 AND ORDLINEID IN (?, ?) ORDER BY 1, 2", 900542, 900543))
         Assert.Equal({"True", "True"}, Rows("SELECT sROUTES FROM s3ORDERDETAIL WHERE sORDERID = ?", 900541))
         s.Boxes.Run(Sub() f.btnCreate.PerformClick())
@@ -463,20 +561,17 @@ Public Class ManufacturingJobs
     ' on the live orders of the type picked, due within the dates, into the Mullions list.
     <Fact>
     Public Sub MullionsAddsTheOrdersMullions()
-        ' A mullion (as Stock Records keeps it, of the mullion material) in a glazed unit's bill of
-        ' materials; a live internal order in Oak due tomorrow of two glazed units.
+        ' A mullion (of the mullion material) in a glazed unit's bill of materials, added in Stock
+        ' Records; a live internal order in Ash due tomorrow of two glazed units.
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900711, "Ash", "AS", "Pale Ash", "True")
-        For Each p In {New Object() {900731, "MU720", "Mullion 720", 720, 40, 2}, New Object() {900732, "GU500", "Glazed unit 500", 500, 720, 1}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), 900321, "True")
-            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), 18, p(5))
-            Bom(CInt(p(0)), CInt(p(0)), 1)
-        Next
-        Bom(900732, 900731, 1)
+        Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
+        Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
+        Bom("GU500", "MU720", 1)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900741, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, 900732, 2, 900711)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, 900711)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -485,26 +580,29 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnAddMulls.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal({"MU720|Mullion 720|Ash|2|720|40|YES"}, f.lvMull.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", Enumerable.Range(0, 7).Select(Function(c) i.SubItems(c).Text))))
-        Assert.Equal({"MULLION|0|900731"}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900742))
+        Assert.Equal({"MULLION|0|" & Id("MU720")}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900742))
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
     ' for that many labels; a scan without the quantity is a wrong barcode.
     <Fact>
     Public Sub MultiLabelsPrintsTheScannedPartsLabels()
-        ' the unit in White, as Stock Records keeps it
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900371, 900331, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT) VALUES (?, ?, ?, ?)", 900372, 900331, 900371, 5)
+        ' the unit's colour White, added in Stock Records; its level's code is what the label scans
+        Dim sr = StockRecords()
+        sr.tbCode.Text = "BU600"
+        Assert.Empty(Click(sr.bCodeSearch))
+        Assert.Empty(PickingRow("Gloss White", Sub() Click(sr.btAddColourSelection)))
+        Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), 900311).Single()
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)
                        f.tbItemCode.Text = text
                        s.Boxes.Run(Sub() f.GetType().GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbItemCode, {New KeyPressEventArgs(ChrW(13))}))
                    End Sub
         ' (This machine has no printer: the print that follows fails into the screen's "Wrong Barcode".)
-        scan("900372|2")
+        scan(level & "|2")
         Assert.Equal({"BU600", "Base unit 600mm", "White", "2"}, {f.lProductCode.Text, f.tbDescription.Text, f.lCodeColour.Text, f.lQTY.Text})
         Dim n = s.Boxes.Said.Count
-        scan("900372")
+        scan(level)
         Assert.Equal({"Wrong Barcode"}, s.Boxes.Said.Skip(n))
     End Sub
 
@@ -541,12 +639,12 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub ProcessListsExplodesAnOrderAndSendsItsPartsToAMachine()
         ' An overdue normal order of one base unit (two panels and a door).
-        Order(900641, "1", 3, "LEG-6", -1, 900331, 1, 900315)
+        Order(900641, "1", 3, "LEG-6", -1, Id("BU600"), 1, 900315)
         Dim said As List(Of String) = Nothing
         Dim batch = ExplodeAndSend(900641, "Panel Saw", said)
         Assert.Empty(said)
         Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900641))
-        Assert.Equal({"900801|2|1", "900802|1|1"}, Rows("SELECT s.PART, s.QTY, s.CUTSTATUS FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.BATCHNO = ? AND RTRIM(m.sMNAME) = ? ORDER BY 1", batch, "Panel Saw"))
+        Assert.Equal({Id("PN600") & "|2|1", Id("DR600") & "|1|1"}, Rows("SELECT s.PART, s.QTY, s.CUTSTATUS FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.BATCHNO = ? AND RTRIM(m.sMNAME) = ? ORDER BY 1", batch, "Panel Saw"))
         Assert.Equal({"900641"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
         Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", 900641))
         Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
@@ -578,12 +676,16 @@ Public Class ManufacturingJobs
     ' length); a length over 4.1 metres is refused.
     <Fact>
     Public Sub WorktopsKeepsTheOffcutsAdded()
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900322, "14", "Worktops")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900332, 900332, "WT3000", "Worktop 3m", 900322, "False")
+        ' a worktop bought in, of the stock type Worktops, added in Stock Types and Stock Records
+        Dim t = Session.Find(Of frmStockTypes)(Open("Stock Types", group:="Stock & M.R.P"))
+        t.txtCode.Text = "14"
+        t.txtDesc.Text = "Worktops"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Item("WT3000", "Worktop 3m", "Worktop 3m", "Worktops", madeIn:=False)
         Dim f = Session.Find(Of frmWorktops1)(Open("Worktops"))
         s.Boxes.Run(Sub() f.TabControl1.SelectedTab = f.TabPage1)
         Dim add = Sub(length As String)
-                      f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = "900332"
+                      f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = Id("WT3000").ToString
                       f.tbColor.Text = "White" : f.tbSYSCOL.Text = "900311"
                       f.tbAddLength.Text = length
                       s.Boxes.Run(Sub() f.btAdd.PerformClick())
@@ -602,7 +704,7 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub NewProcessListExplodesAnOrderAndSendsItsPartsToAMachine()
         ' An overdue normal order of one tall unit (three shelves).
-        Order(900644, "1", 3, "LEG-8", -1, 900804, 1, 900315)
+        Order(900644, "1", 3, "LEG-8", -1, Id("TU500"), 1, 900315)
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900644")
@@ -611,18 +713,18 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|900803|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
+        Assert.Equal({"900311|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
         Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900644))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)
         s.Boxes.Run(Sub() f.cbi1.Checked = True)
-        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = "900803")
+        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
         Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(part, "QTY")))
         Pick(f.SawToSendDropDown, "Panel Saw")
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbsendtosaw.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", 900803, "Panel Saw").Except({panelBatch}).Single()
+        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Panel Saw").Except({panelBatch}).Single()
         Assert.Equal({"900644"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", 900644))
     End Sub

@@ -20,6 +20,25 @@ Public Class SharedFaults
         Return cmd.Execute()
     End Function
 
+    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
+    Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
+        Dim done = False
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If f Is Nothing OrElse done Then Return
+                                   done = True
+                                   work(f)
+                               End Sub
+        timer.Start()
+        Try
+            s.Boxes.Run(stepToRun)
+        Finally
+            timer.Stop()
+        End Try
+        Assert.True(done, GetType(T).Name & " did not show")
+    End Sub
+
     ' A screen that throws from a user's click shows the program's error box, which the tests answer
     ' and keep: My CRM Alerts, clicked behind the gate in the Help Desk edition, whose database holds
     ' no CRM tables.
@@ -107,10 +126,19 @@ Public Class SharedFaults
     ' Stock > Routes New lists the routes by machine group, then by description.
     <Fact>
     Public Sub RoutesNewListsRoutesByGroupThenDescription()
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP) VALUES (?, ?, ?)", 910006, "Saws", "False")
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP) VALUES (?, ?, ?)", 910007, "Edgers", "False")
-        For Each r In {({"910008", "910006", "S2", "Rip"}), ({"910009", "910007", "E1", "Edge"}), ({"910010", "910006", "S1", "Cross cut"})}
-            Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), r(1), r(2), r(3), 1)
+        ' the machine groups, added in Machine Management's pop-up
+        Dim m = Session.Find(Of frmMachineManagement)(s.OpenBehindGate("Manufacturing", "Machine Management"))
+        For Each group In {"Saws", "Edgers"}
+            WithDialog(Of frmMachineGroupPopUp)(Sub() m.BtnAddGroup.PerformClick(),
+                                                Sub(d)
+                                                    d.TxtGroup.Text = group
+                                                    d.BtnAddGroup.PerformClick()
+                                                    If d.Visible Then d.BtnCancel.PerformClick()
+                                                End Sub)
+        Next
+        Dim groupId = Function(name As String) CStr(Sql("SELECT sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sGROUPNAME = ?", name).Fields(0).Value)
+        For Each r In {({"910008", "Saws", "S2", "Rip"}), ({"910009", "Edgers", "E1", "Edge"}), ({"910010", "Saws", "S1", "Cross cut"})}
+            Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), groupId(r(1)), r(2), r(3), 1)
         Next
         Dim f = Session.Find(Of frmRoutes)(s.OpenBehindGate("Stock & M.R.P", "Routes New"))
         Assert.Equal({"E1", "S1", "S2"}, Enumerable.Range(0, f.GvRoutes.RowCount).Select(Function(i) CStr(f.GvRoutes.GetRowCellValue(i, "Code"))))
