@@ -32,7 +32,7 @@ Public Class ManufacturingJobs
             t.chkboxIncInCap.Checked = True
             Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
         Next
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
+        NewCustomer("Acme Kitchens")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900315, "Classic", "CLS", "True")
         Item("BU600", "Base unit 600", "Base unit 600mm", "Units")
@@ -82,6 +82,39 @@ Public Class ManufacturingJobs
 
         beamBatch = ExplodeAndSend(900343, "Beam Saw")
         panelBatch = ExplodeAndSend(900344, "Panel Saw")
+    End Sub
+
+    ' The customer's id, as Customers gave it.
+    Private Shared customer As Integer
+
+    ' Customers (as Finance opens it): New, every box filled in, the first of each list, Save New,
+    ' Yes; first, an outlet added in System Options > Sales Outlets (of the System division and
+    ' customer type the first user ships with), and the credit and manager codes the lists offer,
+    ' reference data no screen enters.
+    Private Sub NewCustomer(ByVal name As String)
+        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
+        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+        Dim o = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+        o.txtOutletNo.Text = "1" : o.txtAccNo.Text = "SHOW1" : o.txtOutletName.Text = "Showroom" : o.txtCredLimit.Text = "0"
+        o.cboxStatus.Text = "OK" : o.cboxType.Text = "System" : o.cboxDivision.Text = "System"
+        o.txtAdd1.Text = "1 Mill Lane" : o.txtTelNo.Text = "0123"
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."},
+                     s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.btnAddNew, {EventArgs.Empty})))
+        Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
+        Next
+        Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
+        customer = CInt(Rows("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", name).Single())
     End Sub
 
     ' The stock ids Stock Records gave the items made, by code.
@@ -198,7 +231,7 @@ Public Class ManufacturingJobs
     ' it, due in the days given.
     Private Sub Order(ByVal id As Integer, ByVal orderType As String, ByVal progress As Integer, ByVal legacy As String, ByVal dueIn As Integer, ByVal item As Integer, ByVal qty As Integer, Optional ByVal range As Integer = 0)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id, 900301, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
+            id, customer, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
             id, id, 900311, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", id, id, 1, orderType)
@@ -535,7 +568,7 @@ Public Class ManufacturingJobs
         Bom("DU600", "EP720", 1)
         Bom("DU600", "DF500", 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
+            900541, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, 900511)
@@ -568,7 +601,7 @@ Public Class ManufacturingJobs
         Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
         Bom("GU500", "MU720", 1)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900741, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
+            900741, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
         Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, 900711)
