@@ -33,8 +33,14 @@ Public Class ManufacturingJobs
             Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
         Next
         NewCustomer("Acme Kitchens")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900315, "Classic", "CLS", "True")
+        white = NewColour("White", "WH", "Gloss White")
+        Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
+        r.txtRangeName.Text = "Classic"
+        r.cbAvail.Checked = True
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        classic = CInt(Rows("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Classic").Single())
         Item("BU600", "Base unit 600", "Base unit 600mm", "Units")
         Item("PN600", "Panel 600", "Panel 600", "Panels", 600, 720)
         Item("DR600", "Door 600", "Door 600", "Doors", 597, 715)
@@ -45,7 +51,7 @@ Public Class ManufacturingJobs
         Bom("TU500", "SH500", 3)
         For Each o In {New Object() {900341, "1", "LEG-1", 14, Id("BU600"), 2}, New Object() {900342, "2", "LEG-2", 14, Id("BU600"), 2},
                        New Object() {900343, "1", "LEG-3", 14, Id("BU600"), 2}, New Object() {900344, "1", "LEG-4", -1, Id("TU500"), 1}}
-            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, 900315, 0))
+            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, classic, 0))
         Next
 
         Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
@@ -83,6 +89,21 @@ Public Class ManufacturingJobs
         beamBatch = ExplodeAndSend(900343, "Beam Saw")
         panelBatch = ExplodeAndSend(900344, "Panel Saw")
     End Sub
+
+    ' The ids of the colour White and the range Classic, as Colours and Ranges gave them.
+    Private Shared white, classic As Integer
+
+    ' Colours: a new colour (its colour picked in the dialog), available; gives its id.
+    Private Function NewColour(ByVal name As String, ByVal code As String, ByVal desc As String) As Integer
+        Dim f = Session.Find(Of frmColours)(Open("Colours", group:="Stock & M.R.P"))
+        f.tbColourName.Text = name
+        f.tbCode.Text = code
+        f.tbDescription.Text = desc
+        f.tbCol.BackColor = Drawing.Color.White
+        f.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() f.btAdd.PerformClick()))
+        Return CInt(Rows("SELECT SYSID FROM s3COLOURS WHERE cNAME = ?", name).Single())
+    End Function
 
     ' The customer's id, as Customers gave it.
     Private Shared customer As Integer
@@ -233,12 +254,12 @@ Public Class ManufacturingJobs
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             id, customer, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
         Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
-            id, id, 900311, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
+            id, id, white, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", id, id, 1, orderType)
         If range = 0 Then
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", id, id, item, qty, 900311)
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", id, id, item, qty, white)
         Else
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", id, id, item, qty, 900311, range)
+            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", id, id, item, qty, white, range)
         End If
     End Sub
 
@@ -427,7 +448,7 @@ Public Class ManufacturingJobs
         PlanSlot(f, "Panel Saw", f.tbThu2, f.tbThu2Perc, "40")
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal({"White", "Capacity not at Maximum by 60%"}, {f.tbThu2.Text, f.tbThuError.Text})
-        Assert.Equal({"4|2|900311|40"}, Rows("SELECT p.DAYOFWEEK, p.SLOTNO, p.COLOUR, p.PARTCAPPERC FROM s3CUTPLAN p JOIN agMACHINES m ON m.sSYSMACHINES = p.SAWNO WHERE RTRIM(m.sMNAME) = ?", "Panel Saw"))
+        Assert.Equal({"4|2|" & white & "|40"}, Rows("SELECT p.DAYOFWEEK, p.SLOTNO, p.COLOUR, p.PARTCAPPERC FROM s3CUTPLAN p JOIN agMACHINES m ON m.sSYSMACHINES = p.SAWNO WHERE RTRIM(m.sMNAME) = ?", "Panel Saw"))
     End Sub
 
     ' New Process Planning opens on the default machine group with the colour ranking.
@@ -511,7 +532,7 @@ Public Class ManufacturingJobs
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged)
         Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900311, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
+            white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
         Assert.Equal("White", f.lvMissing.Items(0).Text)
@@ -560,7 +581,7 @@ Public Class ManufacturingJobs
             r.tbRoute.Text = stage(0) : r.tbCode.Text = stage(1) : r.tbCost.Text = stage(2)
             Assert.Empty(s.Saying(Sub() r.btAddColourSelection.PerformClick()))
         Next
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
+        Dim oak = NewColour("Oak", "OK", "Natural Oak")
         Item("P720VA", "Veneered panel 720", "Veneered panel 720", "Units", 18, 720, 560, colour:=Nothing)
         Item("EP720", "End panel 720", "End panel 720", "Units", 18, 720, 580, colour:=Nothing, route:="SPL")
         Item("DF500", "Door sprayed 500", "Door sprayed 500", "Units", 500, 715, 18, colour:=Nothing, route:="SSHOP")
@@ -569,10 +590,10 @@ Public Class ManufacturingJobs
         Bom("DU600", "DF500", 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, 900511)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, 900511)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -596,15 +617,15 @@ Public Class ManufacturingJobs
     Public Sub MullionsAddsTheOrdersMullions()
         ' A mullion (of the mullion material) in a glazed unit's bill of materials, added in Stock
         ' Records; a live internal order in Ash due tomorrow of two glazed units.
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900711, "Ash", "AS", "Pale Ash", "True")
+        Dim ash = NewColour("Ash", "AS", "Pale Ash")
         Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
         Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
         Bom("GU500", "MU720", 1)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900741, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, 900711)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -625,7 +646,7 @@ Public Class ManufacturingJobs
         sr.tbCode.Text = "BU600"
         Assert.Empty(Click(sr.bCodeSearch))
         Assert.Empty(PickingRow("Gloss White", Sub() Click(sr.btAddColourSelection)))
-        Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), 900311).Single()
+        Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), white).Single()
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)
                        f.tbItemCode.Text = text
@@ -672,7 +693,7 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub ProcessListsExplodesAnOrderAndSendsItsPartsToAMachine()
         ' An overdue normal order of one base unit (two panels and a door).
-        Order(900641, "1", 3, "LEG-6", -1, Id("BU600"), 1, 900315)
+        Order(900641, "1", 3, "LEG-6", -1, Id("BU600"), 1, classic)
         Dim said As List(Of String) = Nothing
         Dim batch = ExplodeAndSend(900641, "Panel Saw", said)
         Assert.Empty(said)
@@ -719,7 +740,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.TabControl1.SelectedTab = f.TabPage1)
         Dim add = Sub(length As String)
                       f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = Id("WT3000").ToString
-                      f.tbColor.Text = "White" : f.tbSYSCOL.Text = "900311"
+                      f.tbColor.Text = "White" : f.tbSYSCOL.Text = white.ToString
                       f.tbAddLength.Text = length
                       s.Boxes.Run(Sub() f.btAdd.PerformClick())
                   End Sub
@@ -737,7 +758,7 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub NewProcessListExplodesAnOrderAndSendsItsPartsToAMachine()
         ' An overdue normal order of one tall unit (three shelves).
-        Order(900644, "1", 3, "LEG-8", -1, Id("TU500"), 1, 900315)
+        Order(900644, "1", 3, "LEG-8", -1, Id("TU500"), 1, classic)
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900644")
@@ -746,7 +767,7 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
         Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900644))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)
