@@ -9,16 +9,18 @@ Public Class ManufacturingJobs
     Private Shared seeded As frmBellerophon
     ' The batches the fixture sends: the Beam Saw's (order LEG-3) and the Panel Saw's (order LEG-4).
     Private Shared beamBatch, panelBatch As String
-    Private Shared bomRow As Integer = 900900
 
-    ' Once a session: stock types, a customer, a colour, a range, a made-in base unit of two panels
-    ' and a door and a tall unit of three shelves (as Stock Records writes them), and four live
-    ' orders of them (as Sales Orders writes them): a normal one past its amend period, a service one
-    ' on order, and two normal ones that the screens below batch. Then, through the screens, what a
-    ' user enters before the jobs: Machine Management's machine group (the default one) and its two
-    ' saws, which make units of panels and doors; Process Planning's White in Monday's first slot of
-    ' the Beam Saw; and Process Lists' batches: LEG-3 exploded and sent to the Beam Saw, LEG-4 to the
-    ' Panel Saw.
+    ' Once a session, through the screens: Stock Types' three types, a customer saved in Customers,
+    ' Colours' White, Ranges' Classic, and in Stock Records a made-in base unit of two panels and a
+    ' door and a tall unit of three shelves. Then four live orders of them, as Sales Orders writes
+    ' them: a normal one past its amend period, a service one on order, and two normal ones that the
+    ' screens below batch (by SQL: the order status "..." takes an order live only on a route's date
+    ' past its lead time, more than two weeks ahead here, so no order can be overdue, and keying six
+    ' orders would take the class past a minute). Then, through the screens, what a user enters
+    ' before the jobs: Machine Management's machine group (the default one) and its two saws, which
+    ' make units of panels and doors; Process Planning's White in Monday's first slot of the Beam
+    ' Saw; and Process Lists' batches: LEG-3 exploded and sent to the Beam Saw, LEG-4 to the Panel
+    ' Saw.
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
