@@ -10,17 +10,16 @@ Public Class ManufacturingJobs
     ' The batches the fixture sends: the Beam Saw's (order LEG-3) and the Panel Saw's (order LEG-4).
     Private Shared beamBatch, panelBatch As String
 
-    ' Once a session, through the screens: Stock Types' three types, a customer saved in Customers,
-    ' Colours' White, Ranges' Classic, and in Stock Records a made-in base unit of two panels and a
-    ' door and a tall unit of three shelves. Then four live orders of them, as Sales Orders writes
-    ' them: a normal one past its amend period, a service one on order, and two normal ones that the
-    ' screens below batch (by SQL: the order status "..." takes an order live only on a route's date
-    ' past its lead time, more than two weeks ahead here, so no order can be overdue, and keying six
-    ' orders would take the class past a minute). Then, through the screens, what a user enters
-    ' before the jobs: Machine Management's machine group (the default one) and its two saws, which
-    ' make units of panels and doors; Process Planning's White in Monday's first slot of the Beam
-    ' Saw; and Process Lists' batches: LEG-3 exploded and sent to the Beam Saw, LEG-4 to the Panel
-    ' Saw.
+    ' Once a session, through the screens, what a user enters before the jobs: Stock Types' three
+    ' types; a customer saved in Customers; Colours' White; Ranges' Classic; in Stock Records a
+    ' made-in base unit of two panels and a door and a tall unit of three shelves; four orders of
+    ' them keyed in Sales Orders and taken live on the day of a route four weeks ahead (the order
+    ' status offers no route day two weeks ahead): a normal one, a service one, and two normal ones
+    ' that the screens below batch; Machine Management's machine group (the default one) and its
+    ' two saws, which make units of panels and doors; Process Planning's White in Monday's first
+    ' slot of the Beam Saw, and its weeks to pull set to five; and Process Lists' batches: LEG-3
+    ' exploded and sent to the Beam Saw, LEG-4 to the Panel Saw. (The orders go by their customer's
+    ' reference.)
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
@@ -51,9 +50,11 @@ Public Class ManufacturingJobs
         Bom("BU600", "PN600", 2)
         Bom("BU600", "DR600", 1)
         Bom("TU500", "SH500", 3)
-        For Each o In {New Object() {900341, "1", "LEG-1", 14, Id("BU600"), 2}, New Object() {900342, "2", "LEG-2", 14, Id("BU600"), 2},
-                       New Object() {900343, "1", "LEG-3", 14, Id("BU600"), 2}, New Object() {900344, "1", "LEG-4", -1, Id("TU500"), 1}}
-            Order(CInt(o(0)), o(1), If(o(0) = 900342, 2, 3), CStr(o(2)), CInt(o(3)), CInt(o(4)), CInt(o(5)), If(o(0) > 900342, classic, 0))
+        deliveryDay = Today.AddDays(28)
+        EnterSelling()
+        EnterRoute("Granite", deliveryDay)
+        For Each o In {({"LEG-1", "NORMAL", "BU600", "2"}), ({"LEG-2", "SERVICE", "BU600", "2"}), ({"LEG-3", "NORMAL", "BU600", "2"}), ({"LEG-4", "NORMAL", "TU500", "1"})}
+            orders(o(0)) = KeyLiveOrder(o(0), o(1), o(2), o(3))
         Next
 
         Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
@@ -87,9 +88,11 @@ Public Class ManufacturingJobs
 
         Dim p = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
         PlanSlot(p, "Beam Saw", p.tbMon1, p.tbMon1Perc, "100")
+        p.tbWeeksToPull.Text = "5"
+        Assert.Equal({"Warning! This will affect the Cutting List screen functionality and other areas of the system. Are you sure you want to do this?"}, s.Saying(Sub() p.btnUpdateWks.PerformClick()))
 
-        beamBatch = ExplodeAndSend(900343, "Beam Saw")
-        panelBatch = ExplodeAndSend(900344, "Panel Saw")
+        beamBatch = ExplodeAndSend(orders("LEG-3"), "Beam Saw")
+        panelBatch = ExplodeAndSend(orders("LEG-4"), "Panel Saw")
     End Sub
 
     ' The ids of the colour White and the range Classic, as Colours and Ranges gave them.
@@ -250,19 +253,165 @@ Public Class ManufacturingJobs
         End Try
     End Function
 
-    ' A live order of one line, in White (and a range, where one is given), as Sales Orders writes
-    ' it, due in the days given.
-    Private Sub Order(ByVal id As Integer, ByVal orderType As String, ByVal progress As Integer, ByVal legacy As String, ByVal dueIn As Integer, ByVal item As Integer, ByVal qty As Integer, Optional ByVal range As Integer = 0)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            id, customer, 1, If(dueIn < 0, Today.AddDays(-7), Today).ToString("MM/dd/yyyy"), 3, progress, legacy, "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
-            id, id, white, Today.AddDays(dueIn).ToString("MM/dd/yyyy"), Today.AddDays(dueIn).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", id, id, 1, orderType)
-        If range = 0 Then
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", id, id, item, qty, white)
-        Else
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", id, id, item, qty, white, range)
-        End If
+    ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
+    ' gate, enters them), the user sells, a reduced and an exempt VAT rate (the order screen's VAT
+    ' boxes take the fourth), the post codes' grid references and a van size (no screen enters
+    ' them); then White the range Classic's colour (Ranges), and the units published, in White and
+    ' priced 100 in Classic (Stock Records).
+    Private Shared selling As Boolean
+    Private Sub EnterSelling()
+        If selling Then Return
+        selling = True
+        For Each level In {"2", "4", "5", "6", "7"}
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
+        Next
+        Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+        Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 900304, "7.5 tonne")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 900305, "R", 5, "Reduced Rate", 3, "False")
+        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 900306, "E", 0, "Exempt", 4, "False")
+        Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
+        r.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
+        Picking(Sub() r.btLUColours.PerformClick(), "White")
+        Assert.Equal({"Add the Colour to the Range?", "The Colour was Added successfully."}, s.Saying(Sub() r.btAddColour.PerformClick()))
+        Dim f = StockRecords()
+        For Each unit In {"BU600", "TU500"}
+            f.tbCode.Text = unit
+            Assert.Empty(Click(f.bCodeSearch))
+            Reveal(f.cPub)
+            s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
+            Assert.Empty(PickingRow("Gloss White", Sub() Click(f.btAddColourSelection)))
+            Assert.Empty(PickingRow("Classic", Sub() Click(f.btAddRange)))
+            Reveal(f.lvRanges)
+            f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
+            Reveal(f.lLpInR)
+            s.Boxes.Run(Sub() Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
+            f.EditBox.Text = "100"
+            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Next
+    End Sub
+
+    ' Runs a step that opens the program's list pickers one after another, and in each takes the
+    ' row of the next text given (OK); gives what the boxes said meanwhile.
+    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
+        Dim picked As New List(Of frmPicker)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
+                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   picked.Add(d)
+                                   If text <> "" Then
+                                       For Each item As ListViewItem In d.lvPicker.Items
+                                           item.Selected = item.Text = text
+                                       Next
+                                   End If
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' The fixture's route day, and its orders' numbers by their customer's reference.
+    Private Shared deliveryDay As Date
+    Private Shared orders As New Dictionary(Of String, Integer)
+
+    ' Sales Orders > New Order > Start New: the customer found and used for the invoice and the
+    ' delivery; the order information picked (the schedule type named) and saved with the
+    ' customer's reference; the lines (code and quantity after each other) typed in, undrilled; then
+    ' the order status "..." (Live Order) on the route's day. Gives the order's number.
+    Private Function KeyLiveOrder(ByVal custRef As String, ByVal schedule As String, ByVal ParamArray lines() As String) As Integer
+        EnterSelling()
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        f.txtCustRefNo.Text = "Acme Kitchens"
+        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
+        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
+        f.txtCustRefDel.Text = "Acme Kitchens"
+        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
+        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
+        Picking(Sub() f.btnLUDefRange.PerformClick(), "")
+        Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
+        Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
+        Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
+        Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
+        For Each b In {f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
+            Picking(Sub() b.PerformClick(), "STANDARD")
+        Next
+        f.txtCustRef.Text = custRef
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
+        For i = 0 To lines.Length - 1 Step 2
+            f.txtItem.Text = lines(i)
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+            f.txtQty.Text = lines(i + 1)
+            f.cboxItemHanding.SelectedItem = "U"
+            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Next
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
+        Assert.Equal("Live Order", f.txtOrdStatus.Text)
+        Return CInt(f.lblORDERNO.Text.Substring(2))
+    End Function
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
+    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF; Route Schedules schedules
+    ' it weekly on that day's weekday for that one week; Add Van adds a van of 100 units; Assign Vans
+    ' puts the van on the scheduled route.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        Dim n = s.Boxes.Said.Count
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        r.txtRouteName.Text = name
+        r.txtRouteDesc.Text = "Aberdeen"
+        r.cbEnabled.Checked = True
+        For Each p In {"AB1 2CD", "AB2 3EF"}
+            r.txtWayCode.Text = p
+            r.txtWayPointDist.Text = "10"
+            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
+        Next
+        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
+        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
+        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
+        sched.rbWeekly.Checked = True
+        sched.dtpStartDate.Value = day
+        sched.dtpEndDate.Value = day.AddDays(6)
+        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
+        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
+        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        v.txtVanName.Text = name & " van"
+        v.cboxVanSize.SelectedIndex = 0
+        v.txtVanDistance.Text = "100"
+        v.txtVanCapacity.Text = "100"
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
+        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
+        a.dtpTo.Value = day
+        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
+        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
+        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
+        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
+        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
+        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
+                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
+                     s.Boxes.Said.Skip(n))
     End Sub
 
     ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
@@ -402,8 +551,8 @@ Public Class ManufacturingJobs
         Dim f = Session.Find(Of frmmanuViewOrders)(Open("Orders Awaiting Processing"))
         Assert.Equal("1 Normal Orders", f.lbOrders.Text)
         Assert.Equal("1 Service Orders", f.lbService.Text)
-        Assert.Equal({"Acme Kitchens", "SO900341", "White", "LEG-1"}, {1, 3, 4, 5}.Select(Function(i) f.lvOrders.Items(0).SubItems(i).Text))
-        Assert.Equal("SO900342", f.lvService.Items(0).SubItems(3).Text)
+        Assert.Equal({"Acme Kitchens", "SO" & orders("LEG-1"), "White"}, {1, 3, 4}.Select(Function(i) f.lvOrders.Items(0).SubItems(i).Text))
+        Assert.Equal("SO" & orders("LEG-2"), f.lvService.Items(0).SubItems(3).Text)
     End Sub
 
     ' Factory Orders lists the live orders past their amend period due within the dates asked for.
@@ -416,7 +565,7 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim listed = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
         Assert.Equal(" Orders (" & listed.Count & ")", f.lblOrderCount.Text)
-        Assert.Equal({"SO900341", "SO900343"}, listed.Where(Function(t) t.StartsWith("SO9003")).OrderBy(Function(t) t))
+        Assert.Equal({"SO" & orders("LEG-1"), "SO" & orders("LEG-3")}, listed.Where(Function(t) {"LEG-1", "LEG-3"}.Any(Function(o) t = "SO" & orders(o))).OrderBy(Function(t) t))
     End Sub
 
     ' Batch Schedule shows the Beam Saw's batch of six parts, none of them cut yet.
@@ -544,7 +693,8 @@ Public Class ManufacturingJobs
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
     End Sub
 
-    ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for.
+    ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for
+    ' (the normal ones, not the service one).
     <Fact>
     Public Sub FactoryOrdersShopFloorListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
@@ -553,7 +703,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         ' (its rows show the carcass colour's description)
-        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(c) c.Text = "Gloss White")))
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
@@ -564,8 +714,14 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems(1).Text = "Gloss White"))
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
+
+    ' The fixture's orders (by customer's reference) a list of orders shows (SO and the number,
+    ' then the carcass colour).
+    Private Shared Function FixtureOrdersIn(ByVal list As ListView) As List(Of String)
+        Return orders.Keys.SelectMany(Function(k) list.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "SO" & orders(k)).Select(Function(i) k & " " & i.SubItems(1).Text)).OrderBy(Function(x) x).ToList()
+    End Function
 
     ' Veneers, Mullions, Specials & Sprayshop's "Add Items to Veneers, Specials and SprayShop from
     ' Orders" takes the live orders of the type picked, due within the dates: their veneered panels
@@ -577,7 +733,8 @@ Public Class ManufacturingJobs
         ' Two route stages of the machine group added in Routes; a veneered panel, an end panel
         ' routed to special shaping, a door routed to the spray shop and a unit made of both, added in
         ' Stock Records; then a live internal order in Oak due tomorrow of the panel and the unit
-        ' (internal and in Oak, so that the other jobs' lists stay as they are).
+        ' (internal and in Oak, so that the other jobs' lists stay as they are), as Sales Orders
+        ' writes it (by SQL: two more orders keyed would take the class past a minute).
         Dim r = Session.Find(Of frmAddRoute)(Open("Routes", group:="Stock & M.R.P"))
         For Each stage In {({"Special shaping", "SPL", "5"}), ({"Spray shop", "SSHOP", "8"})}
             r.tbRoute.Text = stage(0) : r.tbCode.Text = stage(1) : r.tbCost.Text = stage(2)
@@ -618,7 +775,8 @@ Public Class ManufacturingJobs
     <Fact>
     Public Sub MullionsAddsTheOrdersMullions()
         ' A mullion (of the mullion material) in a glazed unit's bill of materials, added in Stock
-        ' Records; a live internal order in Ash due tomorrow of two glazed units.
+        ' Records; a live internal order in Ash due tomorrow of two glazed units, as Sales Orders
+        ' writes it (by SQL, as above).
         Dim ash = NewColour("Ash", "AS", "Pale Ash")
         Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
         Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
@@ -673,7 +831,7 @@ Public Class ManufacturingJobs
         ' (it first lists before its week is set, so the list comes with Refresh)
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal(1, f.GVorders.RowCount)
-        Assert.Equal({"Acme Kitchens", "900341", "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
+        Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString, "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
     End Sub
 
     ' Process Lists lists the normal live orders of the group's product types, due within the
@@ -686,7 +844,7 @@ Public Class ManufacturingJobs
         Assert.Equal("Cutting", f.GroupCombo.Text)
         s.Boxes.Run(Sub() f.btRefresh.PerformClick())
         Assert.Equal(1, f.lvOrders.Rows.Count)
-        Assert.Equal({"Acme Kitchens", "900341"}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
+        Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
     End Sub
 
     ' Process Lists' Explode batches a picked order: the made-in parts of its units' bills of
@@ -694,17 +852,17 @@ Public Class ManufacturingJobs
     ' puts the parts of the planned colour on a machine's list as a new batch, linked to the order.
     <Fact>
     Public Sub ProcessListsExplodesAnOrderAndSendsItsPartsToAMachine()
-        ' An overdue normal order of one base unit (two panels and a door).
-        Order(900641, "1", 3, "LEG-6", -1, Id("BU600"), 1, classic)
+        ' A normal order of one base unit (two panels and a door), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-6", "NORMAL", "BU600", "1")
         Dim said As List(Of String) = Nothing
-        Dim batch = ExplodeAndSend(900641, "Panel Saw", said)
+        Dim batch = ExplodeAndSend(order, "Panel Saw", said)
         Assert.Empty(said)
-        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900641))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", order))
         Assert.Equal({Id("PN600") & "|2|1", Id("DR600") & "|1|1"}, Rows("SELECT s.PART, s.QTY, s.CUTSTATUS FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.BATCHNO = ? AND RTRIM(m.sMNAME) = ? ORDER BY 1", batch, "Panel Saw"))
-        Assert.Equal({"900641"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
-        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", 900641))
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
+        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", order))
         Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
-        Assert.DoesNotContain("900641", f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
+        Assert.DoesNotContain(order.ToString, f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
         Assert.Equal(0, f.lvCutList.Items.Count)
     End Sub
 
@@ -759,18 +917,18 @@ Public Class ManufacturingJobs
     ' day (Process Planning's slot) on a machine's list as a new batch, linked to the order.
     <Fact>
     Public Sub NewProcessListExplodesAnOrderAndSendsItsPartsToAMachine()
-        ' An overdue normal order of one tall unit (three shelves).
-        Order(900644, "1", 3, "LEG-8", -1, Id("TU500"), 1, classic)
+        ' A normal order of one tall unit (three shelves), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-8", "NORMAL", "TU500", "1")
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
-        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900644")
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = order.ToString)
         f.GVorders.ClearSelection()
         f.GVorders.SelectRow(row)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900644))
-        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900644))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", order))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", order))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)
         s.Boxes.Run(Sub() f.cbi1.Checked = True)
@@ -781,7 +939,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.tbsendtosaw.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Panel Saw").Except({panelBatch}).Single()
-        Assert.Equal({"900644"}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
-        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", 900644))
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 End Class
