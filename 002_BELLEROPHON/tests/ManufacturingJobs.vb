@@ -254,10 +254,11 @@ Public Class ManufacturingJobs
     End Function
 
     ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
-    ' gate, enters them), the user sells, a reduced and an exempt VAT rate (the order screen's VAT
-    ' boxes take the fourth), the post codes' grid references and a van size (no screen enters
-    ' them); then White the range Classic's colour (Ranges), and the units published, in White and
-    ' priced 100 in Classic (Stock Records).
+    ' gate, enters them), the post codes' grid references and a van size (no screen enters them);
+    ' then, through the screens, the user made a sales person (Staff/Users' "Can Sell"), a reduced
+    ' and an exempt tax rate (Currency Maint.'s, a box this edition hides: the order screen's VAT
+    ' boxes take the fourth rate), White the range Classic's colour (Ranges), and the units
+    ' published, in White and priced 100 in Classic (Stock Records).
     Private Shared selling As Boolean
     Private Sub EnterSelling()
         If selling Then Return
@@ -265,12 +266,21 @@ Public Class ManufacturingJobs
         For Each level In {"2", "4", "5", "6", "7"}
             Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
-        Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
         Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
         Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
         Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 900304, "7.5 tonne")
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 900305, "R", 5, "Reduced Rate", 3, "False")
-        Sql("INSERT INTO s3EXTERNAL (SYSID, eCODE, eVALUE, eDESCRIPTION, eINDEX, eDEFRATE) VALUES (?, ?, ?, ?, ?, ?)", 900306, "E", 0, "Exempt", 4, "False")
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim st = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() st.gvStaff.FocusedRowHandle = Enumerable.Range(0, st.gvStaff.RowCount).Single(Function(i) Convert.ToString(st.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString))
+        Assert.Empty(s.Saying(Sub() st.clboxOpts.SetItemChecked(3, True)))
+        s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
+        Dim c = Session.Find(Of frmCurrency)(m.xtcSystem.SelectedTabPage)
+        For Each vat In {({"R", "5", "Reduced Rate"}), ({"E", "0", "Exempt"})}
+            c.txtVATCode.Text = vat(0) : c.txtVATValue.Text = vat(1) : c.txtVATDesc.Text = vat(2)
+            Assert.Empty(s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.btnAddNewVAT, {EventArgs.Empty})))
+        Next
         Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
         r.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
         Picking(Sub() r.btLUColours.PerformClick(), "White")
