@@ -691,7 +691,8 @@ Public Class ManufacturingJobs
     ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
     <Fact>
     Public Sub MissingPartsListsTheWeeksMissingParts()
-        ' (as its Send writes a part sent back as damaged)
+        ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
+        ' this minute only once the minute has passed)
         Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
