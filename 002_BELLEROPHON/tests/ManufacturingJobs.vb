@@ -235,7 +235,7 @@ Public Class ManufacturingJobs
 
     ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
     Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
+        Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
                                    For Each item As ListViewItem In d.lvPicker.Items
