@@ -466,7 +466,6 @@ Public Class BetaJobs
         ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
         ' beta form behind the server-name gate, left to its own job)
         Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, bDEFAULT, hCODE, hDESCRIPTION) VALUES (?, 'True', 'N', 'None')", 990580)   ' (a handing: no screen enters them)
         ' (an invoice value summing the items' type, as Invoice Admin saves it: the CRM edition's Company
         ' Information has no Invoice Admin page)
         Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)

@@ -24,8 +24,6 @@ Public Class ManufacturingJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        ' (reference data no screen enters: an order handing, which Stock Records' bill of materials asks for)
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 900300, "U", "Undrilled")
         Dim t = Session.Find(Of frmStockTypes)(Open("Stock Types", group:="Stock & M.R.P"))
         For Each type In {New With {.Code = "1", .Desc = "Units"}, New With {.Code = "2", .Desc = "Panels"}, New With {.Code = "3", .Desc = "Doors"}}
             t.txtCode.Text = type.Code
