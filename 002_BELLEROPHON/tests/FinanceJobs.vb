@@ -18,9 +18,9 @@ Public Class FinanceJobs
         Return cmd.Execute()
     End Function
 
-    ' The look-ups a user keeps before selling: a stock type, two stock items, a range, a colour, a
-    ' handing, as their screens write them; a customer type, a sales outlet and two VAT rates, through
-    ' theirs.
+    ' The look-ups a user keeps before selling (the handings ship with the system data): a stock type,
+    ' two stock items, a range and a colour, as their screens write them; a customer type, a sales
+    ' outlet and two VAT rates, through theirs.
     Private Shared seeded As Boolean
     Private Shared outlet, trade As String
     Private Sub EnterStock()
@@ -31,7 +31,6 @@ Public Class FinanceJobs
         Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930003, 930003, "WALL500", "Wall unit 500", "Wall 500", 930001)
         Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
         Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 930006, "L", "Left")
         ' (the customer type Trade, of the System division, in Divisions/Customer Types, and the sales
         ' outlet Showroom, of that type, in Sales Outlets, as System Options opens them)
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
@@ -726,9 +725,9 @@ Public Class FinanceJobs
     End Sub
 
     ' What selling needs besides the customer, as Ranges, Colours, Stock Records and Sales Order
-    ' Maint. save it: the range available, in a catalogue, with its default colour; a handing for
-    ' undrilled items; each item published for kitchens, in the colour, priced 100 in the range; the
-    ' order levels 2 and 4 to 7 (the charge type an invoiced one); the user sells.
+    ' Maint. save it: the range available, in a catalogue, with its default colour; each item
+    ' published for kitchens, in the colour, priced 100 in the range; the order levels 2 and 4 to 7
+    ' (the charge type an invoiced one); the user sells.
     Private Shared selling As Boolean
     Private Sub EnterSelling()
         EnterStock()
@@ -737,7 +736,6 @@ Public Class FinanceJobs
         Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
         Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
         Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
-        Sql("INSERT INTO s3ORDERHANDING (SYSID, hCODE, hDESCRIPTION) VALUES (?, ?, ?)", 939002, "U", "Undrilled")
         For Each st In {930002, 930003}
             Sellable(st, 100)
         Next

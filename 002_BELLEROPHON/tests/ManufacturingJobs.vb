@@ -7,52 +7,461 @@ Public Class ManufacturingJobs
     Private ReadOnly s As HelpdeskSession
 
     Private Shared seeded As frmBellerophon
+    ' The batches the fixture sends: the Beam Saw's (order LEG-3) and the Panel Saw's (order LEG-4).
+    Private Shared beamBatch, panelBatch As String
 
-    ' Once a session: what Machine Management writes for a machine group (the default one) and its
-    ' two machines, and the orders and batches below.
+    ' Once a session, through the screens, what a user enters before the jobs: Stock Types' three
+    ' types; a customer saved in Customers; Colours' White; Ranges' Classic; in Stock Records a
+    ' made-in base unit of two panels and a door and a tall unit of three shelves; four orders of
+    ' them keyed in Sales Orders and taken live on the day of a route four weeks ahead (the order
+    ' status offers no route day two weeks ahead): a normal one, a service one, and two normal ones
+    ' that the screens below batch; Machine Management's machine group (the default one) and its
+    ' two saws, which make units of panels and doors; Process Planning's White in Monday's first
+    ' slot of the Beam Saw, and its weeks to pull set to five; and Process Lists' batches: LEG-3
+    ' exploded and sent to the Beam Saw, LEG-4 to the Panel Saw. (The orders go by their customer's
+    ' reference.)
     Public Sub New(ByVal s As HelpdeskSession)
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sROUTINGCHOICE, sCAPACITYTOTAL) VALUES (?, ?, ?, ?, ?)",
-            900201, "Cutting", "True", "Fewest jobs", 1000)
-        For Each m In {New Object() {900211, "Panel Saw"}, New Object() {900212, "Beam Saw"}}
-            Sql("INSERT INTO agMACHINES (sSYSMACHINES, sMNAME, sCAPACITY, sGROUPID, sWEEKCAPACITY, sALERTFLAG, sALERTLIMIT, CapMon, CapTue, CapWed, CapThur, CapFri, sUSEWEEKEND) " &
-                "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", m(0), m(1), "True", 900201, 500, "False", 0, 100, 100, 100, 100, 100, "False")
+        Dim t = Session.Find(Of frmStockTypes)(Open("Stock Types", group:="Stock & M.R.P"))
+        For Each type In {New With {.Code = "1", .Desc = "Units"}, New With {.Code = "2", .Desc = "Panels"}, New With {.Code = "3", .Desc = "Doors"}}
+            t.txtCode.Text = type.Code
+            t.txtDesc.Text = type.Desc
+            t.chkboxIncInCap.Checked = True
+            Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
         Next
-        ' The machines make units of panels and doors (Machine Management's product and part types).
-        For Each m In {900211, 900212}
-            Sql("INSERT INTO agMACHINEPRODUCTTYPES (sSYSPRODUCTTYPE, sMACHINEID, sPRODUCTID) VALUES (?, ?, ?)", m + 10, m, "1")
-            For Each t In {"2", "3"}
-                Sql("INSERT INTO agMACHINEPARTTYPES (sSYSPARTTYPE, sMACHINEID, sPARTID) VALUES (?, ?, ?)", m + 20 + CInt(t), m, t)
+        NewCustomer("Acme Kitchens")
+        white = NewColour("White", "WH", "Gloss White")
+        Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
+        r.txtRangeName.Text = "Classic"
+        r.cbAvail.Checked = True
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        classic = CInt(Rows("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Classic").Single())
+        Item("BU600", "Base unit 600", "Base unit 600mm", "Units")
+        Item("PN600", "Panel 600", "Panel 600", "Panels", 600, 720)
+        Item("DR600", "Door 600", "Door 600", "Doors", 597, 715)
+        Item("SH500", "Shelf 500", "Shelf 500", "Panels", 500, 280)
+        Item("TU500", "Tall unit 500", "Tall unit 500", "Units")
+        Bom("BU600", "PN600", 2)
+        Bom("BU600", "DR600", 1)
+        Bom("TU500", "SH500", 3)
+        deliveryDay = Today.AddDays(28)
+        EnterSelling()
+        EnterRoute("Granite", deliveryDay)
+        For Each o In {({"LEG-1", "NORMAL", "BU600", "2"}), ({"LEG-2", "SERVICE", "BU600", "2"}), ({"LEG-3", "NORMAL", "BU600", "2"}), ({"LEG-4", "NORMAL", "TU500", "1"})}
+            orders(o(0)) = KeyLiveOrder(o(0), o(1), o(2), o(3))
+        Next
+
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        ' (a second group, so that the default box can be ticked)
+        AddInPopUp(m.BtnAddGroup, "Cutting", Nothing)
+        AddInPopUp(m.BtnAddGroup, "Edging", Nothing)
+        s.Boxes.Run(Sub() m.GVGroup.FocusedRowHandle = Enumerable.Range(0, m.GVGroup.RowCount).Single(Function(i) CStr(m.GVGroup.GetRowCellValue(i, "Machine Group")) = "Cutting"))
+        m.ChkDefaultGroup.Checked = True
+        s.Boxes.Run(Sub() m.BtnGroupSave.PerformClick())
+        For Each saw In {"Beam Saw", "Panel Saw"}
+            AddInPopUp(m.BtnAddMac, saw, "Cutting")
+            ' (Amend writes the name with a space after it.)
+            Dim focus = Sub() s.Boxes.Run(Sub() m.GVMachines.FocusedRowHandle = Enumerable.Range(0, m.GVMachines.RowCount).Single(Function(i) CStr(m.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = saw))
+            focus()
+            ' its capacity: 500 parts a week, 100 a day, counted in the group's
+            m.TxtCapacity.Text = "500"
+            m.ChkIncludeCap.Checked = True
+            For Each day In {m.txtMon, m.TxtTue, m.txtWed, m.txtThur, m.TxtFri}
+                day.Text = "100"
+            Next
+            s.Boxes.Run(Sub() m.BtnAmendMac.PerformClick())
+            focus()
+            For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}, New With {.Button = m.BtnAddPart, .Code = "3"}}
+                WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                                                Sub(d)
+                                                    d.cboxType.SelectedValue = type.Code
+                                                    d.BtnAdd.PerformClick()
+                                                End Sub)
             Next
         Next
-        ' A customer, a colour and a made-in unit (as Stock and Customers enter them), then three live
-        ' orders of that unit as Sales Orders writes them: a normal one past its amend period, a
-        ' service one on order, and a normal one batched onto the Beam Saw (its saw list rows, as
-        ' batching writes them).
-        Sql("INSERT INTO s3CUSTOMER (SYSID, CUSTOMERNO, NAME, ACCOUNTNO) VALUES (?, ?, ?, ?)", 900301, 1, "Acme Kitchens", "ACME01")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cCOLOR, cAVAILABLE) VALUES (?, ?, ?, ?, ?, ?)", 900311, "White", "WH", "Gloss White", Drawing.Color.White.ToArgb(), "True")
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC, bINCINCAPACITY) VALUES (?, ?, ?, ?)", 900321, "1", "Units", "True")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)",
-            900331, 900331, "BU600", "Base unit 600", "Base unit 600mm", 900321, "True")
-        For Each o In {New Object() {900341, "1", "3", "LEG-1", "False"}, New Object() {900342, "2", "2", "LEG-2", "False"}, New Object() {900343, "1", "4", "LEG-3", "True"}}
-            Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-                o(0), 900301, 1, Today.ToString("MM/dd/yyyy"), 3, o(2), o(3), o(4))
-            Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE, sREQDELDATE) VALUES (?, ?, ?, ?, ?)",
-                o(0), o(0), 900311, Today.AddDays(14).ToString("MM/dd/yyyy"), Today.AddDays(14).ToString("MM/dd/yyyy"))
-            Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", o(0), o(0), 1, o(1))
-            Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", o(0), o(0), 900331, 2, 900311)
+
+        Dim p = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
+        PlanSlot(p, "Beam Saw", p.tbMon1, p.tbMon1Perc, "100")
+        p.tbWeeksToPull.Text = "5"
+        Assert.Equal({"Warning! This will affect the Cutting List screen functionality and other areas of the system. Are you sure you want to do this?"}, s.Saying(Sub() p.btnUpdateWks.PerformClick()))
+
+        beamBatch = ExplodeAndSend(orders("LEG-3"), "Beam Saw")
+        panelBatch = ExplodeAndSend(orders("LEG-4"), "Panel Saw")
+    End Sub
+
+    ' The ids of the colour White and the range Classic, as Colours and Ranges gave them.
+    Private Shared white, classic As Integer
+
+    ' Colours: a new colour (its colour picked in the dialog), available; gives its id.
+    Private Function NewColour(ByVal name As String, ByVal code As String, ByVal desc As String) As Integer
+        Dim f = Session.Find(Of frmColours)(Open("Colours", group:="Stock & M.R.P"))
+        f.tbColourName.Text = name
+        f.tbCode.Text = code
+        f.tbDescription.Text = desc
+        f.tbCol.BackColor = Drawing.Color.White
+        f.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() f.btAdd.PerformClick()))
+        Return CInt(Rows("SELECT SYSID FROM s3COLOURS WHERE cNAME = ?", name).Single())
+    End Function
+
+    ' The customer's id, as Customers gave it.
+    Private Shared customer As Integer
+
+    ' Customers (as Finance opens it): New, every box filled in, the first of each list, Save New,
+    ' Yes; first, an outlet added in System Options > Sales Outlets (of the System division and
+    ' customer type the first user ships with), and the credit and manager codes the lists offer,
+    ' reference data no screen enters.
+    Private Sub NewCustomer(ByVal name As String)
+        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
+        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+        Dim o = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+        o.txtOutletNo.Text = "1" : o.txtAccNo.Text = "SHOW1" : o.txtOutletName.Text = "Showroom" : o.txtCredLimit.Text = "0"
+        o.cboxStatus.Text = "OK" : o.cboxType.Text = "System" : o.cboxDivision.Text = "System"
+        o.txtAdd1.Text = "1 Mill Lane" : o.txtTelNo.Text = "0123"
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."},
+                     s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.btnAddNew, {EventArgs.Empty})))
+        Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
         Next
-        ' (A second batch, on the Panel Saw, is all cut.)
-        For Each b In {New Object() {900351, 900212, 2, 3, 900361}, New Object() {900352, 900212, 2, 0, 900361}, New Object() {900353, 900211, 3, 3, 900362}}
-            Sql("INSERT INTO s3SAWLIST (SYSID, SAW, COLOUR, PART, QTY, CUTSTATUS, DATEADDED, TIMEADDED, USERADDED, BATCHNO, BATCHSEQ, MISSING) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                b(0), b(1), 900311, 900331, b(2), b(3), Today.ToString("MM/dd/yyyy"), "01/01/1900 10:30:00", 1, b(4), 1, "False")
+        Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
+        customer = CInt(Rows("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", name).Single())
+    End Sub
+
+    ' The stock ids Stock Records gave the items made, by code.
+    Private Shared ids As New Dictionary(Of String, Integer)
+    Private Shared Function Id(ByVal code As String) As Integer
+        Return ids(code)
+    End Function
+
+    ' A stock item added in Stock Records (edit mode), as a user does: the new code added, its short
+    ' and long descriptions, its stock type and (unless told not) made in; a part (given its sizes)
+    ' also its structure's sizes, its material (the standard one, or the one named), its colour
+    ' (White, or none) and the route stage named, if any.
+    Private Sub Item(ByVal code As String, ByVal shortDesc As String, ByVal desc As String, ByVal type As String, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0, Optional ByVal z As Integer = 18,
+                     Optional ByVal material As String = "STANDARD", Optional ByVal colour As String = "Gloss White", Optional ByVal route As String = Nothing, Optional ByVal madeIn As Boolean = True)
+        Dim f = StockRecords()
+        f.tbNewItem.Text = code
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        f.tbCode.Text = code
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(code, f.lProductCode.Text)
+        ids(code) = CInt(Rows("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Single())
+        Dim edit = Sub(box As Label, value As String)
+                       Reveal(box)
+                       s.Boxes.Run(Sub() Invoke(box, "OnClick", EventArgs.Empty))
+                       f.EditBox.Text = value
+                       s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                   End Sub
+        edit(f.lShortDesc, shortDesc)
+        edit(f.lLongDesc, desc)
+        Reveal(f.lStockType)
+        Assert.Empty(PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Reveal(f.chkboxMadeIn)
+        If madeIn Then s.Boxes.Run(Sub() Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
+        If x = 0 Then Return
+        For Each size In {New With {.Box = f.lXd, .Value = x}, New With {.Box = f.lyd, .Value = y}, New With {.Box = f.lzd, .Value = z}}
+            edit(size.Box, size.Value.ToString)
         Next
-        For Each b In {900361, 900362}
-            Sql("INSERT INTO s3ORDERBATCH (ORDERID, BATCHNO, QTY, CHECKIN) VALUES (?, ?, ?, ?)", 900343, b, 1, 0)
+        Reveal(f.lMatType)
+        Assert.Empty(PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
+        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
+        If route Is Nothing Then Return
+        Reveal(f.lvRouteChoices)
+        f.lvRouteChoices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = route).Checked = True
+        Assert.Empty(Click(f.btnAddChkChoices))
+    End Sub
+
+    ' A part added to a unit's bill of materials in Stock Records (its BOM tab: the part's code, the
+    ' quantity and the handing).
+    Private Sub Bom(ByVal unit As String, ByVal part As String, ByVal qty As Integer)
+        Dim f = StockRecords()
+        f.tbCode.Text = unit
+        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Equal(unit, f.lProductCode.Text)
+        Reveal(f.tbAddCode)
+        f.tbAddCode.Text = part
+        f.tbQTY.Text = qty.ToString
+        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        f.cbHand.SelectedIndex = 0
+        Assert.Empty(Click(f.btAddSubFromCode))
+    End Sub
+
+    ' Stock Records in edit mode (opened once, then kept).
+    Private Function StockRecords() As frmStockRecords
+        Dim page = s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().FirstOrDefault(Function(p) p.Text = "Stock Records")
+        If page IsNot Nothing Then Return Session.Find(Of frmStockRecords)(page)
+        Dim f = Session.Find(Of frmStockRecords)(Open("Stock Records", group:="Stock & M.R.P"))
+        Assert.Empty(Click(f.btEdit))
+        f.chkUnpublish.Checked = True   ' (the search finds unpublished items too)
+        Return f
+    End Function
+
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Private Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
+    End Sub
+
+    ' Clicks a button as a user does, once it is in view.
+    Private Function Click(ByVal b As Button) As List(Of String)
+        Reveal(b)
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
+        Return s.Saying(Sub() b.PerformClick())
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
+    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
+    ' gate, enters them), the post codes' grid references and a van size (no screen enters them);
+    ' then, through the screens, the user made a sales person (Staff/Users' "Can Sell"), a reduced
+    ' and an exempt tax rate (Currency Maint.'s, a box this edition hides: the order screen's VAT
+    ' boxes take the fourth rate), White the range Classic's colour (Ranges), and the units
+    ' published, in White and priced 100 in Classic (Stock Records).
+    Private Shared selling As Boolean
+    Private Sub EnterSelling()
+        If selling Then Return
+        selling = True
+        For Each level In {"2", "4", "5", "6", "7"}
+            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
+        Next
+        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+        Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 900304, "7.5 tonne")
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim st = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() st.gvStaff.FocusedRowHandle = Enumerable.Range(0, st.gvStaff.RowCount).Single(Function(i) Convert.ToString(st.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString))
+        Assert.Empty(s.Saying(Sub() st.clboxOpts.SetItemChecked(3, True)))
+        s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
+        Dim c = Session.Find(Of frmCurrency)(m.xtcSystem.SelectedTabPage)
+        For Each vat In {({"R", "5", "Reduced Rate"}), ({"E", "0", "Exempt"})}
+            c.txtVATCode.Text = vat(0) : c.txtVATValue.Text = vat(1) : c.txtVATDesc.Text = vat(2)
+            Assert.Empty(s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.btnAddNewVAT, {EventArgs.Empty})))
+        Next
+        Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
+        r.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
+        Picking(Sub() r.btLUColours.PerformClick(), "White")
+        Assert.Equal({"Add the Colour to the Range?", "The Colour was Added successfully."}, s.Saying(Sub() r.btAddColour.PerformClick()))
+        Dim f = StockRecords()
+        For Each unit In {"BU600", "TU500"}
+            f.tbCode.Text = unit
+            Assert.Empty(Click(f.bCodeSearch))
+            Reveal(f.cPub)
+            s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
+            Assert.Empty(PickingRow("Gloss White", Sub() Click(f.btAddColourSelection)))
+            Assert.Empty(PickingRow("Classic", Sub() Click(f.btAddRange)))
+            Reveal(f.lvRanges)
+            f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
+            Reveal(f.lLpInR)
+            s.Boxes.Run(Sub() Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
+            f.EditBox.Text = "100"
+            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
     End Sub
+
+    ' Runs a step that opens the program's list pickers one after another, and in each takes the
+    ' row of the next text given (OK); gives what the boxes said meanwhile.
+    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
+        Dim picked As New List(Of frmPicker)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
+                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   picked.Add(d)
+                                   If text <> "" Then
+                                       For Each item As ListViewItem In d.lvPicker.Items
+                                           item.Selected = item.Text = text
+                                       Next
+                                   End If
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return s.Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' The fixture's route day, and its orders' numbers by their customer's reference.
+    Private Shared deliveryDay As Date
+    Private Shared orders As New Dictionary(Of String, Integer)
+
+    ' Sales Orders > New Order > Start New: the customer found and used for the invoice and the
+    ' delivery; the order information picked (the schedule type named) and saved with the
+    ' customer's reference; the lines (code and quantity after each other) typed in, undrilled; then
+    ' the order status "..." (Live Order) on the route's day. Gives the order's number.
+    Private Function KeyLiveOrder(ByVal custRef As String, ByVal schedule As String, ByVal ParamArray lines() As String) As Integer
+        EnterSelling()
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        f.txtCustRefNo.Text = "Acme Kitchens"
+        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
+        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
+        f.txtCustRefDel.Text = "Acme Kitchens"
+        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
+        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
+        Picking(Sub() f.btnLUDefRange.PerformClick(), "")
+        Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
+        Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
+        Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
+        Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
+        For Each b In {f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
+            Picking(Sub() b.PerformClick(), "STANDARD")
+        Next
+        f.txtCustRef.Text = custRef
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
+        For i = 0 To lines.Length - 1 Step 2
+            f.txtItem.Text = lines(i)
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+            f.txtQty.Text = lines(i + 1)
+            f.cboxItemHanding.SelectedItem = "U"
+            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+        Next
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
+        Assert.Equal("Live Order", f.txtOrdStatus.Text)
+        Return CInt(f.lblORDERNO.Text.Substring(2))
+    End Function
+
+    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
+    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF; Route Schedules schedules
+    ' it weekly on that day's weekday for that one week; Add Van adds a van of 100 units; Assign Vans
+    ' puts the van on the scheduled route.
+    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
+        Dim n = s.Boxes.Said.Count
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
+        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
+        r.txtRouteName.Text = name
+        r.txtRouteDesc.Text = "Aberdeen"
+        r.cbEnabled.Checked = True
+        For Each p In {"AB1 2CD", "AB2 3EF"}
+            r.txtWayCode.Text = p
+            r.txtWayPointDist.Text = "10"
+            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
+        Next
+        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
+        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
+        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
+        sched.rbWeekly.Checked = True
+        sched.dtpStartDate.Value = day
+        sched.dtpEndDate.Value = day.AddDays(6)
+        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
+        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
+        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        v.txtVanName.Text = name & " van"
+        v.cboxVanSize.SelectedIndex = 0
+        v.txtVanDistance.Text = "100"
+        v.txtVanCapacity.Text = "100"
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
+        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
+        a.dtpTo.Value = day
+        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
+        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
+        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
+        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
+        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
+        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
+                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
+                     s.Boxes.Said.Skip(n))
+    End Sub
+
+    ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
+    ' machine of a group.
+    Private Sub AddInPopUp(ByVal button As DevExpress.XtraEditors.SimpleButton, ByVal name As String, ByVal group As String)
+        WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
+                                            Sub(d)
+                                                d.TxtGroup.Text = name
+                                                If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
+                                                d.BtnAddGroup.PerformClick()
+                                                If d.Visible Then d.BtnCancel.PerformClick()
+                                            End Sub)
+    End Sub
+
+    ' Picks a machine in a list of machines (their names as Machine Management keeps them).
+    Private Shared Sub Pick(ByVal list As DevExpress.XtraEditors.ComboBoxEdit, ByVal machine As String)
+        list.SelectedItem = list.Properties.Items.Cast(Of Object)().Single(Function(i) CStr(i).Trim() = machine)
+    End Sub
+
+    ' Process Planning, the machine picked: a slot double-clicked, a colour (White) picked from the
+    ' list it shows, and the slot's share typed into its % box.
+    Private Sub PlanSlot(ByVal f As frmManuCutSched, ByVal machine As String, ByVal slot As TextBox, ByVal share As TextBox, ByVal percent As String)
+        s.Boxes.Run(Sub() Pick(f.cutCapPlanDropDown, machine))
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(slot, {EventArgs.Empty}))
+        s.Boxes.Run(Sub() f.tbSelect.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "White").Selected = True)
+        s.Boxes.Run(Sub() share.Text = percent)
+    End Sub
+
+    ' Process Lists: the order picked and exploded, then its parts (Monday's plan of the Beam Saw)
+    ' sent to a machine; gives the batch they went in and what the boxes said while sending.
+    Private Function ExplodeAndSend(ByVal order As Integer, ByVal machine As String, Optional ByRef said As List(Of String) = Nothing) As String
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = order.ToString)
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
+        Pick(f.SawToSendDropDown, machine)
+        Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+        said = s.Saying(Sub() f.tbSendToSaw.PerformClick())
+        Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+    End Function
 
     Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
         Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
@@ -72,11 +481,13 @@ Public Class ManufacturingJobs
         Return l
     End Function
 
-    ' Clicks a Manufacturing link afresh (its tab, if open, is closed first).
-    Private Function Open(ByVal item As String, Optional ByVal tab As String = Nothing) As DevExpress.XtraTab.XtraTabPage
+    ' Clicks a Manufacturing link (or one of the group named, behind the gate) afresh (its tab, if open, is
+    ' closed first).
+    Private Function Open(ByVal item As String, Optional ByVal tab As String = Nothing, Optional ByVal group As String = Nothing) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = If(tab, item)).ToList()
             p.Dispose()
         Next
+        If group IsNot Nothing Then Return s.OpenBehindGate(group, item)
         Dim link = s.Main.nbManufacturing.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Single(Function(l) l.Caption = item)
         Dim click = GetType(DevExpress.XtraNavBar.NavBarControl).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
         s.Boxes.Run(Sub() click.Invoke(s.Main.nbcMain, {link}))
@@ -102,29 +513,34 @@ Public Class ManufacturingJobs
         Assert.True(done, GetType(T).Name & " did not show")
     End Sub
 
+    ' A user's click on a grid's tick box, in the row and column given.
+    Private Sub TickCell(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal row As Integer, ByVal column As String)
+        Dim table = grid.Controls.OfType(Of DataGridView)().Single()
+        Dim cell = table.Rows(row).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = column)
+        s.Boxes.Run(Sub()
+                        table.CurrentCell = cell
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {New DataGridViewCellEventArgs(cell.ColumnIndex, row)})
+                    End Sub)
+    End Sub
+
     ' Machine Management adds machine groups and machines through its pop-up, as a user does, and a
-    ' product type the machine makes; a group with no name is refused.
+    ' product type the machine makes; a group with no name is refused, and a new group is shown by
+    ' colour.
     <Fact>
     Public Sub MachineManagementAddsGroupsAndMachines()
         Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
-        Dim add = Sub(button As DevExpress.XtraEditors.SimpleButton, name As String, group As String)
-                      WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
-                                                          Sub(d)
-                                                              d.TxtGroup.Text = name
-                                                              If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
-                                                              d.BtnAddGroup.PerformClick()
-                                                              If d.Visible Then d.BtnCancel.PerformClick()
-                                                          End Sub)
-                  End Sub
         Dim n = s.Boxes.Said.Count
-        add(f.BtnAddGroup, "", Nothing)
+        AddInPopUp(f.BtnAddGroup, "", Nothing)
         Assert.Equal({"Assign the group a name by typing in the box"}, s.Boxes.Said.Skip(n))
         Dim groups = f.GVGroup.RowCount, machines = f.GVMachines.RowCount
-        add(f.BtnAddGroup, "Saws", Nothing)
-        add(f.BtnAddGroup, "Edgers", Nothing)
+        AddInPopUp(f.BtnAddGroup, "Saws", Nothing)
+        AddInPopUp(f.BtnAddGroup, "Edgers", Nothing)
         Assert.Equal(groups + 2, f.GVGroup.RowCount)
-        add(f.BtnAddMac, "Saw 1", "Saws")
-        add(f.BtnAddMac, "Edger 1", "Edgers")
+        s.Boxes.Run(Sub() f.GVGroup.FocusedRowHandle = Enumerable.Range(0, f.GVGroup.RowCount).Single(Function(i) CStr(f.GVGroup.GetRowCellValue(i, "Machine Group")) = "Saws"))
+        Assert.Equal("Colour", Convert.ToString(f.cbDispType.EditValue))
+        Assert.Equal({"Colour", "Colour"}, Rows("SELECT sDISPTYPE FROM agMACHINEGROUPS WHERE sGROUPNAME IN (?, ?)", "Saws", "Edgers"))
+        AddInPopUp(f.BtnAddMac, "Saw 1", "Saws")
+        AddInPopUp(f.BtnAddMac, "Edger 1", "Edgers")
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
         Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
@@ -143,8 +559,8 @@ Public Class ManufacturingJobs
         Dim f = Session.Find(Of frmmanuViewOrders)(Open("Orders Awaiting Processing"))
         Assert.Equal("1 Normal Orders", f.lbOrders.Text)
         Assert.Equal("1 Service Orders", f.lbService.Text)
-        Assert.Equal({"Acme Kitchens", "SO900341", "White", "LEG-1"}, {1, 3, 4, 5}.Select(Function(i) f.lvOrders.Items(0).SubItems(i).Text))
-        Assert.Equal("SO900342", f.lvService.Items(0).SubItems(3).Text)
+        Assert.Equal({"Acme Kitchens", "SO" & orders("LEG-1"), "White"}, {1, 3, 4}.Select(Function(i) f.lvOrders.Items(0).SubItems(i).Text))
+        Assert.Equal("SO" & orders("LEG-2"), f.lvService.Items(0).SubItems(3).Text)
     End Sub
 
     ' Factory Orders lists the live orders past their amend period due within the dates asked for.
@@ -157,19 +573,19 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim listed = f.lviewFactOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
         Assert.Equal(" Orders (" & listed.Count & ")", f.lblOrderCount.Text)
-        Assert.Equal({"SO900341", "SO900343"}, listed.Where(Function(t) t.StartsWith("SO9003")).OrderBy(Function(t) t))
+        Assert.Equal({"SO" & orders("LEG-1"), "SO" & orders("LEG-3")}, listed.Where(Function(t) {"LEG-1", "LEG-3"}.Any(Function(o) t = "SO" & orders(o))).OrderBy(Function(t) t))
     End Sub
 
-    ' Batch Schedule shows the Beam Saw's batch of four parts, two of them cut.
+    ' Batch Schedule shows the Beam Saw's batch of six parts, none of them cut yet.
     <Fact>
     Public Sub BatchScheduleShowsTheMachinesBatch()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmBatchSched)(Open("Batch Schedule"))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Beam Saw", f.MachineRefreshDropdown.Text)
+        Assert.Equal("Beam Saw", f.MachineRefreshDropdown.Text.Trim())
         Assert.Equal(1, f.lbBatchShed.Items.Count)
-        Assert.Equal({"900361", "White", "4", "2", "2", "Cutting"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
-        Assert.Equal("Total Parts : 4", f.lTot.Text)
+        Assert.Equal({beamBatch, "White", "6", "0", "6", "Not Cut"}, {1, 4, 5, 6, 7, 8}.Select(Function(i) f.lbBatchShed.Items(0).SubItems(i).Text))
+        Assert.Equal("Total Parts : 6", f.lTot.Text)
     End Sub
 
     ' Process Planning opens on the default machine group and ranks the colours waiting to be cut.
@@ -180,6 +596,18 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Cutting", f.groupcombo.Text)
         Assert.Equal({"White", "100.00"}, {1, 2}.Select(Function(i) f.lvColorRank.Items(0).SubItems(i).Text))
+    End Sub
+
+    ' Process Planning plans a colour for a slot of a machine's day: the slot double-clicked, White
+    ' picked and its share typed in the % box (here Thursday's second slot of the Panel Saw, at 40%).
+    <Fact>
+    Public Sub ProcessPlanningPlansAColourForASlot()
+        Dim f = Session.Find(Of frmManuCutSched)(Open("Process Planning"))
+        Dim n = s.Boxes.Said.Count
+        PlanSlot(f, "Panel Saw", f.tbThu2, f.tbThu2Perc, "40")
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"White", "Capacity not at Maximum by 60%"}, {f.tbThu2.Text, f.tbThuError.Text})
+        Assert.Equal({"4|2|" & white & "|40"}, Rows("SELECT p.DAYOFWEEK, p.SLOTNO, p.COLOUR, p.PARTCAPPERC FROM s3CUTPLAN p JOIN agMACHINES m ON m.sSYSMACHINES = p.SAWNO WHERE RTRIM(m.sMNAME) = ?", "Panel Saw"))
     End Sub
 
     ' New Process Planning opens on the default machine group with the colour ranking.
@@ -194,7 +622,8 @@ Public Class ManufacturingJobs
         Assert.Equal(100.0, CDbl(f.gvColRank.GetRowCellValue(0, "RANK")))
     End Sub
 
-    ' Machine Lists and Machine Queues show the first machine's list of parts still to process.
+    ' Machine Lists and Machine Queues show the first machine's list of parts still to process: the
+    ' Beam Saw's panels and doors.
     <Theory>
     <InlineData("Machine Lists")>
     <InlineData("Machine Queues")>
@@ -202,9 +631,9 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmMachines)(Open(item))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("Beam Saw", f.machineDropDown.Text)
-        Assert.Equal("2 parts remaining on list", f.lRemain.Text)
-        Assert.Equal(1, f.GridView2.RowCount)
+        Assert.Equal("Beam Saw", f.machineDropDown.Text.Trim())
+        Assert.Equal("6 parts remaining on list", f.lRemain.Text)
+        Assert.Equal(2, f.GridView2.RowCount)
         Assert.Equal(item = "Machine Lists", f.PanelControl3.Visible)
     End Sub
 
@@ -216,20 +645,35 @@ Public Class ManufacturingJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim queues = Session.Find(Of frmBatchQueue)(page).pMain.Controls.OfType(Of frmBatchQueues)().ToList()
         Assert.Equal(2, queues.Count)
-        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = "900361"))
-        Assert.Equal("900361", beam.lbBatchShed.Items(0).SubItems(1).Text)
-        Assert.Equal("Parts : 4", beam.lTot.Text)
+        Dim beam = queues.Single(Function(q) q.lbBatchShed.Items.Cast(Of ListViewItem)().Any(Function(i) i.SubItems(1).Text = beamBatch))
+        Assert.Equal({beamBatch}, beam.lbBatchShed.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Assert.Equal("Parts : 6", beam.lTot.Text)
     End Sub
 
-    ' Quality Control lists the batches whose parts are all cut, none of them checked yet, and
-    ' saves the parts of a ticked batch as accepted.
+    ' Machine Lists marks the parts ticked on a machine's list as processed (Processing, then
+    ' Processed): the Panel Saw's batch of shelves; Quality Control then lists that batch, all its
+    ' parts cut and none checked yet, and saves the ticked parts as accepted.
     <Fact>
-    Public Sub QualityControlAcceptsACutBatchsParts()
+    Public Sub QualityControlAcceptsTheProcessedParts()
+        Dim m = Session.Find(Of frmMachines)(Open("Machine Lists"))
+        s.Boxes.Run(Sub() Pick(m.machineDropDown, "Panel Saw"))
+        ' (the list comes again after each button, unticked)
+        Dim tick = Sub()
+                       For Each i In Enumerable.Range(0, m.GridView2.RowCount).Where(Function(r) Convert.ToString(m.GridView2.GetRowCellValue(r, "Batch")) = panelBatch).ToList()
+                           TickCell(m.GridControl2, i, "CHECK")
+                       Next
+                   End Sub
+        tick()
+        Assert.Equal({"Cutting 3 Parts, 0.42 m2 of material required"}, s.Saying(Sub() m.btProcessing.PerformClick()))
+        Assert.Equal({"2"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
+        tick()
+        Assert.Empty(s.Saying(Sub() m.btProcessed.PerformClick()))
+        Assert.Equal({"3"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1, f.gvBatches.RowCount)
-        Assert.Equal({"900362", "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
+        Assert.Equal({panelBatch, "3", "3", "0"}, {"Batch", "Tot Parts", "Not Checked", "Accepted"}.Select(Function(c) Convert.ToString(f.gvBatches.GetRowCellValue(0, c))))
         ' Tick the batch, list its parts, tick them, set them Accepted and save.
         For Each b In {f.BtnSelect, f.BtnRefresh, f.BtnPartsTick}
             s.Boxes.Run(Sub() b.PerformClick())
@@ -239,25 +683,27 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnSetStatus.PerformClick())
         s.Boxes.Run(Sub() f.BtnPartsSave.PerformClick())
         Assert.Equal({"The ticked parts status's have been changed."}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"1"}, Rows("SELECT QUALITY FROM s3SAWLIST WHERE SYSID = ?", 900353))
+        Assert.Equal({"1"}, Rows("SELECT DISTINCT QUALITY FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
     End Sub
 
     ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
     <Fact>
     Public Sub MissingPartsListsTheWeeksMissingParts()
-        ' (as its Send writes a part sent back as damaged)
+        ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
+        ' this minute only once the minute has passed)
         Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900311, 900331, 1, 900361, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
+            white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
         Assert.Equal("White", f.lvMissing.Items(0).Text)
-        Assert.Equal({"1", "System Administrator", "Damaged", "900361"}, {3, 7, 9, 10}.Select(Function(i) f.lvMissing.Items(0).SubItems(i).Text))
+        Assert.Equal({"1", "System Administrator", "Damaged", beamBatch}, {3, 7, 9, 10}.Select(Function(i) f.lvMissing.Items(0).SubItems(i).Text))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbSend.PerformClick())
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
     End Sub
 
-    ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for.
+    ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for
+    ' (the normal ones, not the service one).
     <Fact>
     Public Sub FactoryOrdersShopFloorListsTheOrdersPastAmendment()
         Dim n = s.Boxes.Said.Count
@@ -266,7 +712,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         ' (its rows show the carcass colour's description)
-        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(c) c.Text = "Gloss White")))
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
@@ -277,8 +723,14 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(2, f.lviewFactOrders.Items.Cast(Of ListViewItem)().Count(Function(r) r.SubItems(1).Text = "Gloss White"))
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
+
+    ' The fixture's orders (by customer's reference) a list of orders shows (SO and the number,
+    ' then the carcass colour).
+    Private Shared Function FixtureOrdersIn(ByVal list As ListView) As List(Of String)
+        Return orders.Keys.SelectMany(Function(k) list.Items.Cast(Of ListViewItem)().Where(Function(i) i.Text = "SO" & orders(k)).Select(Function(i) k & " " & i.SubItems(1).Text)).OrderBy(Function(x) x).ToList()
+    End Function
 
     ' Veneers, Mullions, Specials & Sprayshop's "Add Items to Veneers, Specials and SprayShop from
     ' Orders" takes the live orders of the type picked, due within the dates: their veneered panels
@@ -287,29 +739,29 @@ Public Class ManufacturingJobs
     ' routed); a second add finds none new.
     <Fact>
     Public Sub VeneersAddsTheOrdersVeneeredPanelsSpecialsAndSprayedParts()
-        ' The machine group's route stages (as Routes adds them); a veneered panel, an end panel
-        ' routed to special shaping, a door routed to the spray shop and a unit made of both (as
-        ' Stock Records and its bill of materials keep them); then a live internal order in Oak due
-        ' tomorrow of the panel and the unit (internal and in Oak, so that the other jobs' lists stay
-        ' as they are).
-        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900521, "Special shaping", "SPL", 5, 900201)
-        Sql("INSERT INTO s3ROUTESTAGES (SYSID, rROUTEDESCRIPTION, rROUTECODE, rROUTECOST, rGROUPID) VALUES (?, ?, ?, ?, ?)", 900522, "Spray shop", "SSHOP", 8, 900201)
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900511, "Oak", "OK", "Natural Oak", "True")
-        For Each p In {New Object() {900531, "P720VA", "Veneered panel 720", 18, 720, 560}, New Object() {900532, "EP720", "End panel 720", 18, 720, 580},
-                       New Object() {900533, "DF500", "Door sprayed 500", 500, 715, 18}, New Object() {900534, "DU600", "Dresser unit 600", 600, 720, 560}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sDESCRIPTION, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(2), 900321, "True")
-            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), p(5), 1)
+        ' Two route stages of the machine group added in Routes; a veneered panel, an end panel
+        ' routed to special shaping, a door routed to the spray shop and a unit made of both, added in
+        ' Stock Records; then a live internal order in Oak due tomorrow of the panel and the unit
+        ' (internal and in Oak, so that the other jobs' lists stay as they are), as Sales Orders
+        ' writes it (by SQL: two more orders keyed would take the class past a minute).
+        Dim r = Session.Find(Of frmAddRoute)(Open("Routes", group:="Stock & M.R.P"))
+        For Each stage In {({"Special shaping", "SPL", "5"}), ({"Spray shop", "SSHOP", "8"})}
+            r.tbRoute.Text = stage(0) : r.tbCode.Text = stage(1) : r.tbCost.Text = stage(2)
+            Assert.Empty(s.Saying(Sub() r.btAddColourSelection.PerformClick()))
         Next
-        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900535, 900532, 900521, Now.ToString("MM/dd/yyyy HH:mm:ss"))
-        Sql("INSERT INTO s3STOCKROUTING (SYSID, sSTOCKID, sSTAGE, sTIME) VALUES (?, ?, ?, ?)", 900536, 900533, 900522, Now.ToString("MM/dd/yyyy HH:mm:ss"))
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900537, 900534, 900532, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900538, 900534, 900533, 2)
+        Dim oak = NewColour("Oak", "OK", "Natural Oak")
+        Item("P720VA", "Veneered panel 720", "Veneered panel 720", "Units", 18, 720, 560, colour:=Nothing)
+        Item("EP720", "End panel 720", "End panel 720", "Units", 18, 720, 580, colour:=Nothing, route:="SPL")
+        Item("DF500", "Door sprayed 500", "Door sprayed 500", "Units", 500, 715, 18, colour:=Nothing, route:="SSHOP")
+        Item("DU600", "Dresser unit 600", "Dresser unit 600", "Units", 600, 720, 560, colour:=Nothing)
+        Bom("DU600", "EP720", 1)
+        Bom("DU600", "DF500", 2)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900541, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, 900511, Today.AddDays(1).ToString("MM/dd/yyyy"))
+            900541, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, 900531, 3, 900511)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, 900534, 1, 900511)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -320,7 +772,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Oak|P720VA|720|560|3"}, listed(f.lvVen, {2, 3, 4, 5, 6}))
         Assert.Equal({"EP720|End panel 720|Oak"}, listed(f.lvSpecials, {1, 2, 5}))
         Assert.Equal({"DF500|Door sprayed 500|Oak"}, listed(f.lvSpray, {1, 2, 5}))
-        Assert.Equal({"900542|VENEER|900531", "900543|SPECIALS|900532", "900543|SPRAYSHOP|900533"},
+        Assert.Equal({"900542|VENEER|" & Id("P720VA"), "900543|SPECIALS|" & Id("EP720"), "900543|SPRAYSHOP|" & Id("DF500")},
                      Rows("SELECT ORDLINEID, TYPE, PARTID FROM s3FOROUTES WHERE STATUS = 0 AND ORDLINEID IN (?, ?) ORDER BY 1, 2", 900542, 900543))
         Assert.Equal({"True", "True"}, Rows("SELECT sROUTES FROM s3ORDERDETAIL WHERE sORDERID = ?", 900541))
         s.Boxes.Run(Sub() f.btnCreate.PerformClick())
@@ -331,19 +783,18 @@ Public Class ManufacturingJobs
     ' on the live orders of the type picked, due within the dates, into the Mullions list.
     <Fact>
     Public Sub MullionsAddsTheOrdersMullions()
-        ' A mullion (as Stock Records keeps it, of the mullion material) in a glazed unit's bill of
-        ' materials; a live internal order in Oak due tomorrow of two glazed units.
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION, cAVAILABLE) VALUES (?, ?, ?, ?, ?)", 900711, "Ash", "AS", "Pale Ash", "True")
-        For Each p In {New Object() {900731, "MU720", "Mullion 720", 720, 40, 2}, New Object() {900732, "GU500", "Glazed unit 500", 500, 720, 1}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), 900321, "True")
-            Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(3), p(4), 18, p(5))
-        Next
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900733, 900732, 900731, 1)
+        ' A mullion (of the mullion material) in a glazed unit's bill of materials, added in Stock
+        ' Records; a live internal order in Ash due tomorrow of two glazed units, as Sales Orders
+        ' writes it (by SQL, as above).
+        Dim ash = NewColour("Ash", "AS", "Pale Ash")
+        Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
+        Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
+        Bom("GU500", "MU720", 1)
         Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900741, 900301, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, 900711, Today.AddDays(1).ToString("MM/dd/yyyy"))
+            900741, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
+        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
         Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, 900732, 2, 900711)
+        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -352,26 +803,29 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnAddMulls.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal({"MU720|Mullion 720|Ash|2|720|40|YES"}, f.lvMull.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", Enumerable.Range(0, 7).Select(Function(c) i.SubItems(c).Text))))
-        Assert.Equal({"MULLION|0|900731"}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900742))
+        Assert.Equal({"MULLION|0|" & Id("MU720")}, Rows("SELECT TYPE, STATUS, PARTID FROM s3FOROUTES WHERE ORDLINEID = ?", 900742))
     End Sub
 
     ' Multi Labels reads a scanned stock-level code and quantity and shows the part in its colour
     ' for that many labels; a scan without the quantity is a wrong barcode.
     <Fact>
     Public Sub MultiLabelsPrintsTheScannedPartsLabels()
-        ' the unit in White, as Stock Records keeps it
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900371, 900331, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT) VALUES (?, ?, ?, ?)", 900372, 900331, 900371, 5)
+        ' the unit's colour White, added in Stock Records; its level's code is what the label scans
+        Dim sr = StockRecords()
+        sr.tbCode.Text = "BU600"
+        Assert.Empty(Click(sr.bCodeSearch))
+        Assert.Empty(PickingRow("Gloss White", Sub() Click(sr.btAddColourSelection)))
+        Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), white).Single()
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)
                        f.tbItemCode.Text = text
                        s.Boxes.Run(Sub() f.GetType().GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tbItemCode, {New KeyPressEventArgs(ChrW(13))}))
                    End Sub
         ' (This machine has no printer: the print that follows fails into the screen's "Wrong Barcode".)
-        scan("900372|2")
+        scan(level & "|2")
         Assert.Equal({"BU600", "Base unit 600mm", "White", "2"}, {f.lProductCode.Text, f.tbDescription.Text, f.lCodeColour.Text, f.lQTY.Text})
         Dim n = s.Boxes.Said.Count
-        scan("900372")
+        scan(level)
         Assert.Equal({"Wrong Barcode"}, s.Boxes.Said.Skip(n))
     End Sub
 
@@ -386,7 +840,7 @@ Public Class ManufacturingJobs
         ' (it first lists before its week is set, so the list comes with Refresh)
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal(1, f.GVorders.RowCount)
-        Assert.Equal({"Acme Kitchens", "900341", "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
+        Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString, "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
     End Sub
 
     ' Process Lists lists the normal live orders of the group's product types, due within the
@@ -399,40 +853,26 @@ Public Class ManufacturingJobs
         Assert.Equal("Cutting", f.GroupCombo.Text)
         s.Boxes.Run(Sub() f.btRefresh.PerformClick())
         Assert.Equal(1, f.lvOrders.Rows.Count)
-        Assert.Equal({"Acme Kitchens", "900341"}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
+        Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString}, {0, 2}.Select(Function(i) Convert.ToString(f.lvOrders.Rows(0).Cells(i).Value)))
     End Sub
 
     ' Process Lists' Explode batches a picked order: the made-in parts of its units' bills of
-    ' materials go into the parts to process, and the order is batched and off the list.
+    ' materials go into the parts to process, and the order is batched and off the list; Send then
+    ' puts the parts of the planned colour on a machine's list as a new batch, linked to the order.
     <Fact>
-    Public Sub ProcessListsExplodesAnOrderIntoItsParts()
-        ' A tall unit made of three shelves (as Stock Records keeps them, the shelf stocked in
-        ' White), a range, and an overdue normal order of one tall unit in that range.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900623, "2", "Shelves")
-        For Each p In {New Object() {900633, "SH500", "Shelf 500", 900623}, New Object() {900634, "TU500", "Tall unit 500", 900321}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
-        Next
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900633, 900633, 500, 280, 18, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900635, 900634, 900633, 3)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900636, 900633, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900637, 900633, 900636, 0, 0, 0, 0, 0)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900641, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-6", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900641, 900641, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900641, 900641, 1, 1)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900638, "Classic", "CLS", "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900641, 900641, 900634, 1, 900311, 900638)
-        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
-        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
-        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = "900641")
-        f.lvOrders.ClearSelection()
-        row.Selected = True
-        Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
-        Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|900633|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900641))
-        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900641))
-        Assert.DoesNotContain("900641", f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
+    Public Sub ProcessListsExplodesAnOrderAndSendsItsPartsToAMachine()
+        ' A normal order of one base unit (two panels and a door), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-6", "NORMAL", "BU600", "1")
+        Dim said As List(Of String) = Nothing
+        Dim batch = ExplodeAndSend(order, "Panel Saw", said)
+        Assert.Empty(said)
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", order))
+        Assert.Equal({Id("PN600") & "|2|1", Id("DR600") & "|1|1"}, Rows("SELECT s.PART, s.QTY, s.CUTSTATUS FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.BATCHNO = ? AND RTRIM(m.sMNAME) = ? ORDER BY 1", batch, "Panel Saw"))
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
+        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
+        Assert.DoesNotContain(order.ToString, f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
+        Assert.Equal(0, f.lvCutList.Items.Count)
     End Sub
 
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
@@ -459,13 +899,17 @@ Public Class ManufacturingJobs
     ' length); a length over 4.1 metres is refused.
     <Fact>
     Public Sub WorktopsKeepsTheOffcutsAdded()
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900322, "14", "Worktops")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900332, 900332, "WT3000", "Worktop 3m", 900322, "False")
+        ' a worktop bought in, of the stock type Worktops, added in Stock Types and Stock Records
+        Dim t = Session.Find(Of frmStockTypes)(Open("Stock Types", group:="Stock & M.R.P"))
+        t.txtCode.Text = "14"
+        t.txtDesc.Text = "Worktops"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Item("WT3000", "Worktop 3m", "Worktop 3m", "Worktops", madeIn:=False)
         Dim f = Session.Find(Of frmWorktops1)(Open("Worktops"))
         s.Boxes.Run(Sub() f.TabControl1.SelectedTab = f.TabPage1)
         Dim add = Sub(length As String)
-                      f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = "900332"
-                      f.tbColor.Text = "White" : f.tbSYSCOL.Text = "900311"
+                      f.tbWorktop.Text = "WT3000" : f.tbSYSCODE.Text = Id("WT3000").ToString
+                      f.tbColor.Text = "White" : f.tbSYSCOL.Text = white.ToString
                       f.tbAddLength.Text = length
                       s.Boxes.Run(Sub() f.btAdd.PerformClick())
                   End Sub
@@ -478,61 +922,33 @@ Public Class ManufacturingJobs
     End Sub
 
     ' New Process List's Explode batches a picked order: the made-in parts of its units' bills of
-    ' materials go into the parts to process, and the order is batched.
+    ' materials go into the parts to process; Send then puts the parts of the colour planned for the
+    ' day (Process Planning's slot) on a machine's list as a new batch, linked to the order.
     <Fact>
-    Public Sub NewProcessListExplodesAnOrderIntoItsParts()
-        ' A wall unit made of two panels (as Stock Records keeps them, the panel stocked in White),
-        ' a range, and an overdue normal order of one wall unit in that range.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900323, "2", "Panels")
-        For Each p In {New Object() {900333, "PN500", "Panel 500", 900323}, New Object() {900334, "WU500", "Wall unit 500", 900321}}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", p(0), p(0), p(1), p(2), p(3), "True")
-        Next
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900333, 900333, 500, 300, 18, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 900335, 900334, 900333, 2)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sSTOCKID, sCOLOURID) VALUES (?, ?, ?)", 900336, 900333, 900311)
-        Sql("INSERT INTO s3STOCKLEVELS (SYSID, sSTOCKID, sCOLOURID, sCURRENT, sALLOCATED, sONORDER, sMAXLEVEL, sMINLEVEL) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 900337, 900333, 900336, 0, 0, 0, 0, 0)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
-            900344, 900301, 1, Today.AddDays(-7).ToString("MM/dd/yyyy"), 3, 3, "LEG-4", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900344, 900344, 900311, Today.AddDays(-1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900344, 900344, 1, 1)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE, rAVAILABLE) VALUES (?, ?, ?, ?)", 900338, "Shaker", "SHK", "True")
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900344, 900344, 900334, 1, 900311, 900338)
+    Public Sub NewProcessListExplodesAnOrderAndSendsItsPartsToAMachine()
+        ' A normal order of one tall unit (three shelves), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-8", "NORMAL", "TU500", "1")
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
-        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = "900344")
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = order.ToString)
         f.GVorders.ClearSelection()
         f.GVorders.SelectRow(row)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnExplodeOrders.PerformClick())
         Assert.Equal({"Complete"}, s.Boxes.Said.Skip(n))
-        Assert.Equal({"900311|900333|2"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", 900344))
-        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", 900344))
-    End Sub
-
-    ' New Process List sends the parts to process of a colour planned for the day (Process
-    ' Planning's slot) to a machine as a new batch.
-    <Fact>
-    Public Sub NewProcessListSendsThePlannedColourToAMachine()
-        ' A made-in door (as Stock Records keeps it), three of them to process for the batched
-        ' order (as Explode writes them), and White planned in Monday's first slot of the Beam Saw.
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 900423, "3", "Doors")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, "DR500", "Door 500", 900423, "True")
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 900433, 900433, 500, 700, 18, 1)
-        Sql("INSERT INTO s3ORDERBOM (COLORID, PARTID, QTY, ORDERID, RANGEID) VALUES (?, ?, ?, ?, ?)", 900311, 900433, 3, 900343, 0)
-        Sql("INSERT INTO s3CUTPLAN (SYSID, COLOUR, DAYOFWEEK, PARTCAP, PARTCAPPERC, SAWNO, SLOTNO) VALUES (?, ?, ?, ?, ?, ?, ?)", 900439, 900311, 1, 100, 100, 900212, 1)
-        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", order))
+        Assert.Equal({"4|True"}, Rows("SELECT ORDPROGRESS, ORDCUT FROM s3ORDERS WHERE SYSID = ?", order))
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal("Gloss White", f.tbmon1.Text)
         s.Boxes.Run(Sub() f.cbi1.Checked = True)
-        Dim row = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = "900433")
-        Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(row, "QTY")))
-        f.SawToSendDropDown.SelectedItem = "Panel Saw"
-        Dim n = s.Boxes.Said.Count
+        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
+        Assert.Equal("3", Convert.ToString(f.GVcutlist.GetRowCellValue(part, "QTY")))
+        Pick(f.SawToSendDropDown, "Panel Saw")
+        n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbsendtosaw.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Dim sent = Rows("SELECT SAW, COLOUR, QTY, CUTSTATUS, BATCHNO FROM s3SAWLIST WHERE PART = ?", 900433)
-        Assert.Equal("900211|900311|3|1", String.Join("|", sent.Single().Split("|"c).Take(4)))
-        Assert.Contains("900343|" & sent.Single().Split("|"c)(4), Rows("SELECT ORDERID, BATCHNO FROM s3ORDERBATCH"))
-        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE PARTID = ?", 900433))
+        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Panel Saw").Except({panelBatch}).Single()
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 End Class

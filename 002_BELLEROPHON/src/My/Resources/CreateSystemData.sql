@@ -55,6 +55,8 @@ INSERT INTO [dbo].[s3MISSREASON] ([SYSID], [REASON]) VALUES (1, 'Damaged'), (2, 
 GO
 INSERT INTO [dbo].[s3DISPATCHNOTEREASONS] ([dCODE], [dDESCRIPTION]) VALUES ('MIS', 'Missing'), ('DMG', 'Damaged')
 GO
+INSERT INTO [dbo].[s3ORDERHANDING] ([SYSID], [bDEFAULT], [hCODE], [hDESCRIPTION]) VALUES (1, 1, 'U', 'Unhanded'), (2, 0, 'L', 'Left'), (3, 0, 'R', 'Right')
+GO
 INSERT INTO [dbo].[s3DISPVANSIZES] ([SYSID], [vVANSIZE]) VALUES (1, '3.5 tonne'), (2, '7.5 tonne'), (3, '18 tonne')
 GO
 INSERT INTO [dbo].[s3COSTCENTRES] ([SYSID], [CODE], [DESCRIPTION], [bDEFAULT], [bENABLED]) VALUES (1, 'GEN', 'General', 1, 1)
