@@ -727,7 +727,8 @@ Public Class FinanceJobs
     ' What selling needs besides the customer, as Ranges, Colours, Stock Records and Sales Order
     ' Maint. save it: the range available, in a catalogue, with its default colour; each item
     ' published for kitchens, in the colour, priced 100 in the range; the order levels 2 and 4 to 7
-    ' (the charge type an invoiced one); the user sells.
+    ' (the charge type an invoiced one); then the user made a sales person in System Options >
+    ' Staff/Users (its "Can Sell" ticked).
     Private Shared selling As Boolean
     Private Sub EnterSelling()
         EnterStock()
@@ -742,7 +743,12 @@ Public Class FinanceJobs
         For Each level In {"2", "4", "5", "6", "7"}
             Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
-        Sql("UPDATE s3STAFF SET CANSELL = ? WHERE USERID = ?", "1", s.Main.UserId)
+        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
+        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.gvStaff.FocusedRowHandle = Enumerable.Range(0, staff.gvStaff.RowCount).Single(Function(i) Convert.ToString(staff.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+        Assert.Empty(s.Saying(Sub() staff.clboxOpts.SetItemChecked(3, True)))
     End Sub
 
     ' A stock item made one to sell, as Stock Records saves it: published for kitchens, in the
