@@ -536,7 +536,7 @@ Public Class FinanceJobs
     ' went live); Print Collection Notes with none ticked says so; with it ticked it prints its
     ' collection note (no printer here: the note is written to a file).
     <Fact>
-    Public Sub CollectionNotesPrintsTheNoteOfAnOrderCollectedToday()
+    Public Sub CollectionNotesPrintsTheNoteOfAnOrderOnItsCollectionDay()
         Dim ord = LiveOrder("Lark Homes", "Kitchen 7 return", "Awaiting Delivery", LiveOrder("Lark Homes", "Kitchen 7"))
         Dim rep = EnterReport("COLNOTE")
         Dim f = Session.Find(Of frmDispNotes)(s.OpenBehindGate("Dispatch", "Deliveries/To Follows and Collection Notes"))
