@@ -276,10 +276,9 @@ Public Class BetaJobs
     ' Routes > Add Route names it with two way points (a new route is for every order type); Route
     ' Schedules schedules it weekly on that day's weekday for that one week; Add Van adds a van;
     ' Assign Vans puts the van on the scheduled route. The post codes' grid references come with the
-    ' post office's list and the van sizes with the sizes kept: no screen enters them.
+    ' post office's list: no screen enters them.
     Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
         Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town'), ('AB2 3EF', '401000', '801000', 'Town')")
-        Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 990597, "7.5 tonne")
         Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
         Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)

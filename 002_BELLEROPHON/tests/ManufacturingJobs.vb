@@ -252,7 +252,7 @@ Public Class ManufacturingJobs
     End Function
 
     ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
-    ' gate, enters them), the post codes' grid references and a van size (no screen enters them);
+    ' gate, enters them), the post codes' grid references (no screen enters them);
     ' then, through the screens, the user made a sales person (Staff/Users' "Can Sell"), a reduced
     ' and an exempt tax rate (Currency Maint.'s, a box this edition hides: the order screen's VAT
     ' boxes take the fourth rate), White the range Classic's colour (Ranges), and the units
@@ -266,7 +266,6 @@ Public Class ManufacturingJobs
         Next
         Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
         Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
-        Sql("INSERT INTO s3DISPVANSIZES (SYSID, vVANSIZE) VALUES (?, ?)", 900304, "7.5 tonne")
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
