@@ -14,17 +14,9 @@ Public MustInherit Class AnalysisHrItSteps
         Me.out = out
     End Sub
 
-    Protected Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' Rows of a query, each row's columns joined with "|".
     Protected Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
-        Dim rs = Sql(text, values)
+        Dim rs = s.Sql(text, values)
         Dim l As New List(Of String)
         Do While Not rs.EOF
             l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(k) CStr(rs.Fields(k).Value))))
@@ -58,7 +50,7 @@ Public MustInherit Class AnalysisHrItSteps
 
     ' A department of staff (once a session): no screen enters one.
     Protected Sub AddDepartment(ByVal id As Integer, ByVal name As String)
-        If Sql("SELECT SYSID FROM s3STAFFDEPARTMENTS WHERE DEPARTMENT = ?", name).EOF Then Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
+        If s.Sql("SELECT SYSID FROM s3STAFFDEPARTMENTS WHERE DEPARTMENT = ?", name).EOF Then s.Sql("INSERT INTO s3STAFFDEPARTMENTS (SYSID, DEPARTMENT, DeptEnabled) VALUES (?, ?, ?)", id, name, "True")
     End Sub
 
     ' A customer as Customers enters one (once a session): New, the name, address and contact, the
@@ -66,10 +58,10 @@ Public MustInherit Class AnalysisHrItSteps
     ' customer number. The credit and manager codes its lists offer are added first on System
     ' Options > Lookup Maintenance, and an outlet on Sales Outlets (once).
     Protected Function EnterCustomer(ByVal name As String, Optional ByVal type As String = "System") As Integer
-        Dim found = Function() Sql("SELECT CUSTOMERNO FROM s3CUSTOMER WHERE NAME = ?", name)
+        Dim found = Function() s.Sql("SELECT CUSTOMERNO FROM s3CUSTOMER WHERE NAME = ?", name)
         If Not found().EOF Then Return CInt(found().Fields(0).Value)
         EnterOutlet(1, "Head Office")
-        If Sql("SELECT SYSID FROM s3CUSTOMERCREDIT").EOF Then
+        If s.Sql("SELECT SYSID FROM s3CUSTOMERCREDIT").EOF Then
             Dim l = SystemOption(Of frmLUMaint)(Function(m) m.bbiLUMaint)
             For Each code In {({"Credit Codes", "cCODE", "C30"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
                 l.GridViewTables.FocusedRowHandle = Enumerable.Range(0, l.GridViewTables.RowCount).Single(Function(i) CStr(l.GridViewTables.GetRowCellValue(i, "Table")) = code(0))
@@ -98,7 +90,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' A sales outlet as System Options > Sales Outlets adds one, of the shipped System division and
     ' customer type (once a session). Gives its SYSID.
     Protected Function EnterOutlet(ByVal no As Integer, ByVal name As String) As Integer
-        Dim found = Function() Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", name)
+        Dim found = Function() s.Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", name)
         If found().EOF Then
             Dim f = SystemOption(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
             f.txtOutletNo.Text = no.ToString() : f.txtAccNo.Text = "OUT" & no : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
@@ -110,13 +102,13 @@ Public MustInherit Class AnalysisHrItSteps
     End Function
 
     Protected Sub Insert(ByVal table As String, ByVal columns As String, ParamArray values() As Object)
-        Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
+        s.Sql("INSERT INTO " & table & " (" & columns & ") VALUES (" & String.Join(", ", values.Select(Function(v) "?")) & ")", values)
         added.Add({table, values(0).ToString()})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each a In added
-            Sql("DELETE FROM " & a(0) & " WHERE SYSID = ?", a(1))
+            s.Sql("DELETE FROM " & a(0) & " WHERE SYSID = ?", a(1))
         Next
     End Sub
 
@@ -129,7 +121,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' Customer Services User option ticked when asked, and a user of their own when asked (Create
     ' User, Save User: the jobs alert the user a job is given to). Gives their staff SYSID.
     Protected Function EnterStaff(ByVal forename As String, ByVal surname As String, ByVal department As String, ByVal custServ As Boolean, Optional ByVal user As Boolean = False) As Integer
-        Dim found = Function() Sql("SELECT SYSID FROM s3STAFF WHERE FORENAME = ? AND SURNAME = ?", forename, surname)
+        Dim found = Function() s.Sql("SELECT SYSID FROM s3STAFF WHERE FORENAME = ? AND SURNAME = ?", forename, surname)
         If found().EOF Then
             Dim f = SystemOption(Of frmStaffAndUser)(Function(m) m.bbiStaff)
             s.Boxes.Run(Sub() Click(f.btnClear))
@@ -155,7 +147,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' A division, and a customer type of it when named, as System Options > Divisions/Customer Types
     ' enters them (once a session).
     Protected Sub EnterDivision(ByVal name As String, ByVal code As String, Optional ByVal custType As String = Nothing, Optional ByVal custCode As String = Nothing)
-        If Not Sql("SELECT SYSID FROM s3STAFFDIVISIONS WHERE DIVISION = ?", name).EOF Then Return
+        If Not s.Sql("SELECT SYSID FROM s3STAFFDIVISIONS WHERE DIVISION = ?", name).EOF Then Return
         Dim d = SystemOption(Of frmCustTypes)(Function(m) m.bbiDivisions)
         d.txtDivName.Text = name
         d.txtDivCode.Text = code
@@ -182,7 +174,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' The communication and request types a call is logged with, as Log Maintenance adds them
     ' (once a session).
     Protected Sub EnterLogTypes()
-        If Not Sql("SELECT SYSID FROM s3CUSTSERVICEREQTYPE WHERE cREQCODE = ?", "FLT").EOF Then Return
+        If Not s.Sql("SELECT SYSID FROM s3CUSTSERVICEREQTYPE WHERE cREQCODE = ?", "FLT").EOF Then Return
         Dim f = Session.Find(Of frmCustServMaint)(OpenFresh("Customer Services", "Log Maintenance", "Customer Services Log Maintenance"))
         For Each t In {"Telephone", "Letter"}
             f.txtAddComType.Text = t
@@ -214,7 +206,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' The system types, affected system and task a HelpDesk job is logged with, as HelpDesk
     ' Maintenance adds them (once a session).
     Protected Sub EnterHelpDeskLists()
-        If Not Sql("SELECT SYSID FROM s3ITHELPDESKTASKS WHERE hTASKS = ?", "REBOOT").EOF Then Return
+        If Not s.Sql("SELECT SYSID FROM s3ITHELPDESKTASKS WHERE hTASKS = ?", "REBOOT").EOF Then Return
         Dim f = Session.Find(Of frmITMaint)(OpenFresh("I.T.", "HelpDesk Maintenance", "I.T. HelpDesk Maintenance"))
         For Each t In {"PC", "SERVER"}
             f.txtAddSystemType.Text = t
@@ -256,11 +248,11 @@ Public MustInherit Class AnalysisHrItSteps
     ' a period table (agACCOUNTPERIODS, or s3ACCOUNTPERIODS as the stock import writes it). No
     ' screen of these editions enters them: their Company Information drops its Period Admin page.
     Protected Sub AddPeriods(ByVal table As String, ByVal firstId As Integer)
-        If CInt(Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
+        If CInt(s.Sql("SELECT COUNT(*) FROM " & table & " WHERE PYEAR = ?", Today.Year.ToString()).Fields(0).Value) >= 12 Then Return
         For Each y In {Today.Year - 1, Today.Year}
             For m = 1 To 12
                 Dim start = New Date(y, m, 1)
-                Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
+                s.Sql("INSERT INTO " & table & " (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
                     firstId + (y - Today.Year + 1) * 12 + m, y.ToString(), m, start.ToString("MM/dd/yyyy H:mm"), start.AddMonths(1).AddMinutes(-1).ToString("MM/dd/yyyy H:mm"))
             Next
         Next
@@ -330,7 +322,7 @@ Public Class AnalysisHrItJobs
         f.txtNotes.Text = "Door hinge broken"
         Dim said = s.Saying(Sub() f.btnSave.PerformClick())
         Assert.Equal("The Job has been Saved.", said.First())
-        Dim rs = Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
+        Dim rs = s.Sql("SELECT c.NAME, t.cCOMTYPE, r.cREQDESC, p.cPRIORITY, s.cSTATUS, j.cNOTES, j.cGIVENTO FROM s3CUSTSERVICE j JOIN s3CUSTOMER c ON c.SYSID = j.cREQUESTFROM JOIN s3CUSTSERVICECOMTYPE t ON t.SYSID = j.cCOMMTYPE JOIN s3CUSTSERVICEREQTYPE r ON r.SYSID = j.cREQTYPE JOIN s3CUSTSERVICEPRIORITY p ON p.SYSID = j.cPRIORITY JOIN s3CUSTSERVICESTATUS s ON s.SYSID = j.cSTATUS WHERE j.cJOBNO = ?", CInt(jobNo))
         Assert.Equal({"Bloggs Kitchens", "Telephone", "Fault", "HIGH", "OPEN", "Door hinge broken", carol.ToString()}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, f.lviewData.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text = jobNo).Count())
     End Sub
@@ -354,7 +346,7 @@ Public Class AnalysisHrItJobs
         f.txtNotes.Text = "Wrong colour"
         Assert.Equal({"The Job has been Saved.", "Could not send Assignment Email as the person the job has been Assigned to has no Email Address setup.", "The Assignment Email was sent."},
                      s.Saying(Sub() f.btnSave.PerformClick()))
-        Assert.Equal(nora.ToString(), CStr(Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
+        Assert.Equal(nora.ToString(), CStr(s.Sql("SELECT cGIVENTO FROM s3CUSTSERVICE WHERE cJOBNO = ?", jobNo).Fields(0).Value))
     End Sub
 
     ' I.T. HelpDesk logs a job: New, the boxes picked from their lists, Save; the job is kept
@@ -371,7 +363,7 @@ Public Class AnalysisHrItJobs
         Assert.StartsWith(Space(16) & "Click Yes to Save the Job", said(0))
         Dim jobNo = said(1).Split(" "c)(2)
         Assert.Equal("Job No " & jobNo & " was Saved.", said(1))
-        Dim rs = Sql("SELECT t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID WHERE h.SYSID = ?", CInt(jobNo))
+        Dim rs = s.Sql("SELECT t.hSYSTEMTYPE, a.hSYSTEM, j.hJOBTYPE, p.hPRIORITY, s.hSTATUS, h.hNOTES, h.hGIVENTO, k.hTASKS FROM s3ITHELPDESK h JOIN s3ITHELPDESKSYSTEMTYPE t ON t.SYSID = h.hSYSTEMTYPE JOIN s3ITHELPDESKSYSTEM a ON a.SYSID = h.hAFFECTEDSYSTEM JOIN s3ITHELPDESKJOBTYPE j ON j.SYSID = h.hJOBTYPE JOIN s3ITHELPDESKPRIORITY p ON p.SYSID = h.hPRIORITY JOIN s3ITHELPDESKSTATUS s ON s.SYSID = h.hSTATUS JOIN s3ITHELPDESKJOBTASKS jt ON jt.JOBID = h.SYSID JOIN s3ITHELPDESKTASKS k ON k.SYSID = jt.TASKID WHERE h.SYSID = ?", CInt(jobNo))
         Assert.Equal({"PC", "ACCOUNTS", "FAULT", "HIGH", "OPEN", "Will not boot", ian.ToString(), "REBOOT"}, Enumerable.Range(0, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
@@ -579,9 +571,9 @@ Public Class AnalysisHrItJobs
         types.txtCode.Text = "99"
         types.txtDesc.Text = "Doors"
         Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
-        Dim doors = Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "99").Fields(0).Value
+        Dim doors = s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "99").Fields(0).Value
         Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, doors)
-        Dim cust = CInt(Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Trade Doors Ltd", "Trade")).Fields(0).Value)
+        Dim cust = CInt(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Trade Doors Ltd", "Trade")).Fields(0).Value)
         Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, cust, Today.ToString("MM/dd/yyyy"))
         Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
         Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
@@ -762,14 +754,14 @@ Public Class HrJobs
         Assert.Equal("New Print", d.bttnInsert.Text)
         Assert.False(d.bttnCancelPrint.Visible)
         Assert.True(IsDBNull(d.gridviewPrint.GetRowCellValue(0, "Print")))
-        Dim rs = Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", fay)
+        Dim rs = s.Sql("SELECT COUNT(*), COUNT(iTHUMB) FROM agHRPRINT WHERE sSTAFFID = ?", fay)
         Assert.Equal({"1", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
     ' A training course as HR's maintenance screen makes one (once a session): New Course, the name,
     ' description and length, a level added with its box's button, Save.
     Private Sub EnterCourse(ByVal name As String)
-        If Not Sql("SELECT SYSHRTRAININGCOURSES FROM agHRTRAININGCOURSES WHERE sCOURSENAME = ?", name).EOF Then Return
+        If Not s.Sql("SELECT SYSHRTRAININGCOURSES FROM agHRTRAININGCOURSES WHERE sCOURSENAME = ?", name).EOF Then Return
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
         Dim m = Session.Find(Of frmHRMaintenance)(hr)

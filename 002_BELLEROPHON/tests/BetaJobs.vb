@@ -11,18 +11,6 @@ Public MustInherit Class BetaScreens
         Me.s = s
     End Sub
 
-    Protected Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
-    Protected Function Scalar(ByVal text As String, ParamArray values() As Object) As String
-        Return CStr(Sql(text, values).Fields(0).Value)
-    End Function
-
     ' A screen placed on a new page of a tab control and started, as the handlers do: the page
     ' selected, then start run (answering its boxes), then the visit logged under the active group.
     Protected Function Place(Of T As Form)(ByVal f As T, ByVal tabs As XtraTabControl, ByVal caption As String, ByVal start As Action(Of T), Optional ByVal group As String = Nothing) As T
@@ -147,7 +135,7 @@ Public MustInherit Class BetaScreens
     ' stock type and colour named (picked from their lists), adds the range (ticked in the list) and
     ' takes the list price typed on it. Gives the item's stock id.
     Protected Function StockItem(ByVal code As String, ByVal range As String, Optional ByVal price As Integer = 20, Optional ByVal type As String = Nothing, Optional ByVal colour As String = Nothing) As String
-        If Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", range) = "0" Then
+        If s.Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", range) = "0" Then
             Dim r = Session.Find(Of frmRanges)(OpenFresh("Stock & M.R.P", "Ranges"))
             r.txtRangeName.Text = range
             s.Picking(Sub() r.btLUPriceGroup.PerformClick())
@@ -170,7 +158,7 @@ Public MustInherit Class BetaScreens
         Assert.Empty(ClickOn(f.lLpInR))
         f.EditBox.Text = CStr(price)
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.EditBox, {New KeyPressEventArgs(ChrW(13))}))
-        Return Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code)
+        Return s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code)
     End Function
 
     ' Runs a step that opens the program's grid pickers (ShowLookupGrid) and answers each with OK on
@@ -278,7 +266,7 @@ Public Class BetaJobs
     ' Assign Vans puts the van on the scheduled route. The post codes' grid references come with the
     ' post office's list: no screen enters them.
     Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town'), ('AB2 3EF', '401000', '801000', 'Town')")
+        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town'), ('AB2 3EF', '401000', '801000', 'Town')")
         Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
         Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
@@ -329,10 +317,10 @@ Public Class BetaJobs
             Assert.Empty(Click(f.btnAddNew))
         Next
         Assert.Equal({"Large", "Small"}, Enumerable.Range(0, f.GridViewDispTypes.RowCount).Select(Function(i) CStr(f.GridViewDispTypes.GetRowCellValue(i, "Name"))))
-        Assert.Equal(parcel, Scalar("SELECT iSTOCKID FROM agDISPATCHTYPES WHERE sCODE = ?", "LP"))
+        Assert.Equal(parcel, s.Scalar("SELECT iSTOCKID FROM agDISPATCHTYPES WHERE sCODE = ?", "LP"))
         f.txtName.Text = "Medium"
         Assert.Equal({"The code you are trying to add already exists. Please check and try again."}, Click(f.btnAddNew))
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agDISPATCHTYPES"))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agDISPATCHTYPES"))
     End Sub
 
     ' Promo Codes (Sales Orders): a code off the entire order and one off a product found by its code;
@@ -354,11 +342,11 @@ Public Class BetaJobs
         Assert.Empty(Key(f.txtProdCode, Keys.Enter))
         Assert.Empty(Click(f.btnAddNew))
         Assert.Equal({"HINGE5", "SPRING"}, Enumerable.Range(0, f.GridViewCodes.RowCount).Select(Function(i) CStr(f.GridViewCodes.GetRowCellValue(i, "Code"))))
-        Assert.Equal(hinge, Scalar("SELECT p.iTYPE FROM agPROMOPRODS p JOIN agPROMOCODES c ON c.SYSPROMOCODES = p.SYSPROMOCODES WHERE c.sCODE = ?", "HINGE5"))
+        Assert.Equal(hinge, s.Scalar("SELECT p.iTYPE FROM agPROMOPRODS p JOIN agPROMOCODES c ON c.SYSPROMOCODES = p.SYSPROMOCODES WHERE c.sCODE = ?", "HINGE5"))
         s.Boxes.Run(Sub() f.btnClearDetails.PerformClick())
         f.txtCode.Text = "HALF" : f.txtDesc.Text = "Too much" : f.rgValueType.SelectedIndex = 1 : f.txtValue.Value = 150 : f.rgPromoType.SelectedIndex = 2
         Assert.Equal({"When choosing a Value Type of Precentage the value cannot be more than 100."}, Click(f.btnAddNew))
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agPROMOCODES"))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agPROMOCODES"))
     End Sub
 
     ' Sales Order Maint. (System Options): an order type of the Type level and one of the Cross Charge
@@ -376,10 +364,10 @@ Public Class BetaJobs
         cross.txtName.Text = "FREE"
         Assert.Empty(Click(cross.btnAdd))
         Assert.Contains("DISPLAY", Enumerable.Range(0, type.gvLevels.RowCount).Select(Function(i) CStr(type.gvLevels.GetRowCellValue(i, "lDESC"))))
-        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL5 WHERE lDESC = ?", "FREE"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL5 WHERE lDESC = ?", "FREE"))
         type.txtName.Text = "DISPLAY"
         Assert.Equal({"The new order level you are trying to add already exists. Please check and amend."}, Click(type.btnAdd))
-        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL2 WHERE lDESC = ?", "DISPLAY"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL2 WHERE lDESC = ?", "DISPLAY"))
     End Sub
 
     ' Stock Texture (Stock & M.R.P): two textures made, each with a copy of the shipped Blank texture's
@@ -405,14 +393,14 @@ Public Class BetaJobs
             f.imgLB.SelectedIndex = Enumerable.Range(0, f.imgLB.Items.Count).Single(Function(i) CStr(f.imgLB.Items(i).Value) = t(0))
             Assert.Empty(Click(f.btnLinkMatToText))
         Next
-        Dim blank = Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Blank")
+        Dim blank = s.Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Blank")
         Assert.StartsWith("89504e47", blank)
-        Assert.Equal(blank, Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Ash"))
+        Assert.Equal(blank, s.Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Ash"))
         Assert.Equal({"STANDARD Oak", "MULLION Ash"}, Enumerable.Range(0, f.grdViewMatTextures.RowCount).Select(Function(i) f.grdViewMatTextures.GetRowCellValue(i, "Material") & " " & f.grdViewMatTextures.GetRowCellValue(i, "Texture Name")).OrderByDescending(Function(x) x.Split(" "c)(1)))
         s.Boxes.Run(Sub() f.btnClearTexture.PerformClick())
         f.txtTextName.Text = "Oak"
         Assert.Equal({"There is already a texture with that name, please try another name."}, Click(f.btnAddTexture))
-        Assert.Equal("3", Scalar("SELECT COUNT(*) FROM agTEXTURES"))
+        Assert.Equal("3", s.Scalar("SELECT COUNT(*) FROM agTEXTURES"))
     End Sub
 
     ' Campaigns (C.R.M): a campaign starting today of two tasks of its own, two customers added to it by
@@ -443,7 +431,7 @@ Public Class BetaJobs
         Next
         Assert.Equal({"The campaign you've entered it due to start today, would you like to start it now?"}, Click(f.btnAddCustomers))
         Assert.Equal("Started", f.txtCampStatus.Text)
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM agCAMPAIGNCUSTS cc JOIN agTASKASSIGN t ON t.sysTaskAssign = cc.SYSTASKID JOIN agTASKADMIN a ON a.sysTaskAdmin = t.sysTaskAdmin WHERE a.sTaskName = ? AND t.sStatus = 'Open'", "Follow-up call"))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agCAMPAIGNCUSTS cc JOIN agTASKASSIGN t ON t.sysTaskAssign = cc.SYSTASKID JOIN agTASKADMIN a ON a.sysTaskAdmin = t.sysTaskAdmin WHERE a.sTaskName = ? AND t.sStatus = 'Open'", "Follow-up call"))
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbCampaignProg)
         Dim p = cs.myCampaignProg
         Assert.Equal({"Follow-up call Open 2", "Mail shot Open 1"}, p.grdProgress.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value & " " & r.Cells(2).Value))
@@ -464,10 +452,10 @@ Public Class BetaJobs
         Dim drawer = StockItem("DRAWER1", "Shaker", 35, "Doors", "Ivory")
         ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
         ' beta form behind the server-name gate, left to its own job)
-        Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
+        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
         ' (an invoice value summing the items' type, as Invoice Admin saves it: the CRM edition's Company
         ' Information has no Invoice Admin page)
-        Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
+        s.Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
 
         Dim m = SalesOrders()
         Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
@@ -482,7 +470,7 @@ Public Class BetaJobs
         Assert.Empty(Click(f.btnUseCustDetails))
         Assert.Equal("Rowan Homes", f.txtCustName.Text)
         Assert.Empty(Click(f.btnCopyFromCust))
-        Assert.Equal(Scalar("SELECT a.SYSID FROM s3CUSTOMERADDRESSES a JOIN s3CUSTOMER c ON c.SYSID = a.CUSTOMERID WHERE c.NAME = ? AND a.DELIVERY = 'Y'", "Rowan Homes"), Scalar("SELECT DELADDID FROM s3ORDERS WHERE SYSID = ?", ord))
+        Assert.Equal(s.Scalar("SELECT a.SYSID FROM s3CUSTOMERADDRESSES a JOIN s3CUSTOMER c ON c.SYSID = a.CUSTOMERID WHERE c.NAME = ? AND a.DELIVERY = 'Y'", "Rowan Homes"), s.Scalar("SELECT DELADDID FROM s3ORDERS WHERE SYSID = ?", ord))
         f.txtSalesPerson.Text = "Sally Sales"
         f.txtCustRef.Text = "Kitchen refit"
         f.txtDefRange.Text = "Shaker"
@@ -491,7 +479,7 @@ Public Class BetaJobs
             DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
         Next
         Assert.Equal({"Update the Order Information?", "Order Information Updated."}, Click(f.btnUpdateInfo))
-        Assert.Equal(Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), s.Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
         f.txtFindSO.Text = ord
         Assert.Empty(Key(f.txtFindSO, Keys.Enter))
         Assert.Equal("Shaker", f.txtDefRange.Text)
@@ -501,13 +489,13 @@ Public Class BetaJobs
             f.txtQty.Text = item(1)
             Assert.Empty(Click(f.btnAddItem))
         Next
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ?", ord))
-        Assert.Equal("75", Scalar("SELECT NetValue FROM agORDERPRICE WHERE OrderNo = ?", ord))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ?", ord))
+        Assert.Equal("75", s.Scalar("SELECT NetValue FROM agORDERPRICE WHERE OrderNo = ?", ord))
         Assert.Empty(Picking("Status", "Live Order", Sub() Press(f.txtOrdStatus)))
         Assert.Equal("Live Order", f.txtOrdStatus.Text)
-        Assert.Equal(CStr(s3GBCode.cnstLIVEORDER), Scalar("SELECT ORDSTATUS FROM s3ORDERS WHERE SYSID = ?", ord))
-        Assert.Equal(Today.AddDays(30).ToString("MM/dd/yyyy"), CDate(Scalar("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord)).ToString("MM/dd/yyyy"))
-        Assert.Equal("North", Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
+        Assert.Equal(CStr(s3GBCode.cnstLIVEORDER), s.Scalar("SELECT ORDSTATUS FROM s3ORDERS WHERE SYSID = ?", ord))
+        Assert.Equal(Today.AddDays(30).ToString("MM/dd/yyyy"), CDate(s.Scalar("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord)).ToString("MM/dd/yyyy"))
+        Assert.Equal("North", s.Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
     End Sub
 End Class
 
@@ -545,7 +533,7 @@ Public Class BetaSecurityCodesJob
             Assert.Equal("", f.txtSecCode.Text)
             Assert.False(f.btnAssignCode.Enabled)
         Next
-        Assert.Equal(codes(0), Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Seller"))
-        Assert.Equal(codes(1), Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Trader"))
+        Assert.Equal(codes(0), s.Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Seller"))
+        Assert.Equal(codes(1), s.Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Trader"))
     End Sub
 End Class

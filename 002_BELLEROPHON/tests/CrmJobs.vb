@@ -85,14 +85,6 @@ Public Class CrmJobs
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' Opens a combo's list as a user does (some lists are filled then).
     Private Shared Sub DropDown(ByVal c As ComboBox)
         GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
@@ -126,10 +118,10 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         Dim f = NewCustomer("Acme Ltd", "End User")
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
+        Dim rs = s.Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
         Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
-        Assert.Equal("UK", CStr(Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
-        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
+        Assert.Equal("UK", CStr(s.Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
+        Assert.Equal(2, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
         f.txtFind.Text = "Acme"
         s.Boxes.Run(Sub() f.btnFind.PerformClick())
         Assert.Equal("Acme Ltd", f.lviewCustNames.Items.Cast(Of ListViewItem)().Single().SubItems(2).Text)
@@ -142,7 +134,7 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         NewCustomer("Second Co", "Trade", "ACC1")
         Assert.Equal({"The Account No you have entered already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-        Assert.Equal(0, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
+        Assert.Equal(0, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
     End Sub
 
     ' The discounts page is shut for End User customers and open for the others.
@@ -160,7 +152,7 @@ Public Class CrmJobs
         f.cboxOrdType.SelectedIndex = 0
         s.Boxes.Run(Sub() f.btnAddDisc.PerformClick())
         Assert.Equal(1, f.lviewDiscounts.Items.Count)
-        Assert.Equal(10.0, CDbl(Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
+        Assert.Equal(10.0, CDbl(s.Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
     End Sub
 
     ' Assign Role on the customer (its Roles page): the Account Manager role, to the System
@@ -216,7 +208,7 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() a.Button2.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("You have assigned the task CALL BACK to SYSTEM ADMINISTRATOR for customer TASK CO", a.TextEdit2.Text)
-        Assert.Equal("Open", Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
+        Assert.Equal("Open", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
 
         f.tcCustomers.SelectedTab = f.tpCustDetails
         s.Boxes.Run(Sub() f.btnCalender.PerformClick())
@@ -248,7 +240,7 @@ Public Class CrmJobs
         Dim f = NewCustomer("Done Co", "Trade")
         AssignRole(f)
         AssignTask(f)
-        Dim task = CInt(Sql("SELECT sysTaskAssign FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields(0).Value)
+        Dim task = CInt(s.Sql("SELECT sysTaskAssign FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields(0).Value)
         s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
         Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
         Assert.Equal(1, v.GridView1.RowCount)
@@ -257,8 +249,8 @@ Public Class CrmJobs
         Assert.Equal("Call back", v.txtTaskName.Text)
         s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
         Assert.Equal("There are no tasks linked to this task.", s.Boxes.Said.Last())
-        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", task).Fields("sStatus").Value)
-        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", task).Fields("Status").Value)
+        Assert.Equal("Closed", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", task).Fields("sStatus").Value)
+        Assert.Equal("Closed", s.Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", task).Fields("Status").Value)
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
@@ -310,10 +302,10 @@ Public Class CrmJobs
         f.ListBoxControl2.SelectedItem = "Call back"
         Assert.Empty(s.Saying(Sub() f.SimpleButton3.PerformClick()))
         Assert.Equal("The trigger NEWTRADES3CUSTOMER has now been created. On the INSERT command for the table S3CUSTOMER for type TRADE", f.LabelControl13.Text)
-        Dim eventId = Function() CInt(Sql("SELECT sysEventID FROM agEvents WHERE sEventName = ?", "New trade customer").Fields(0).Value)
+        Dim eventId = Function() CInt(s.Sql("SELECT sysEventID FROM agEvents WHERE sEventName = ?", "New trade customer").Fields(0).Value)
         Dim first = eventId()
-        Assert.Equal("Call back", CStr(Sql("SELECT a.sTaskName FROM agTaskEvents e JOIN agTaskAdmin a ON a.sysTaskAdmin = e.sysTaskID WHERE e.sysEventID = ?", first).Fields(0).Value))
-        Dim actions = Function(c As frmCusts) Sql("SELECT ieventID FROM agEventAction WHERE iCustID = ?", CInt(c.lblSYSID.Text))
+        Assert.Equal("Call back", CStr(s.Sql("SELECT a.sTaskName FROM agTaskEvents e JOIN agTaskAdmin a ON a.sysTaskAdmin = e.sysTaskID WHERE e.sysEventID = ?", first).Fields(0).Value))
+        Dim actions = Function(c As frmCusts) s.Sql("SELECT ieventID FROM agEventAction WHERE iCustID = ?", CInt(c.lblSYSID.Text))
         Assert.Equal(first, CInt(actions(NewCustomer("Event Co", "Trade")).Fields(0).Value))
 
         f = Events()

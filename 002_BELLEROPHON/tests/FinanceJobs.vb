@@ -10,14 +10,6 @@ Public Class FinanceJobs
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' The look-ups a user keeps before selling (the handings ship with the system data): a stock type,
     ' two stock items, a range and a colour, as their screens write them; a customer type, a sales
     ' outlet and two VAT rates, through theirs.
@@ -26,11 +18,11 @@ Public Class FinanceJobs
     Private Sub EnterStock()
         If seeded Then Return
         seeded = True
-        Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 930001, "1", "Cabinets")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930002, 930002, "BASE600", "Base unit 600", "Base 600", 930001)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930003, 930003, "WALL500", "Wall unit 500", "Wall 500", 930001)
-        Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 930001, "1", "Cabinets")
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930002, 930002, "BASE600", "Base unit 600", "Base 600", 930001)
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 930003, 930003, "WALL500", "Wall unit 500", "Wall 500", 930001)
+        s.Sql("INSERT INTO s3RANGES (SYSID, rRANGENAME, rOURCODE) VALUES (?, ?, ?)", 930004, "Shaker", "SHK")
+        s.Sql("INSERT INTO s3COLOURS (SYSID, cNAME, cCODE, cDESCRIPTION) VALUES (?, ?, ?, ?)", 930005, "Ivory", "IV", "Ivory")
         ' (the customer type Trade, of the System division, in Divisions/Customer Types, and the sales
         ' outlet Showroom, of that type, in Sales Outlets, as System Options opens them)
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
@@ -46,8 +38,8 @@ Public Class FinanceJobs
         so.cboxStatus.Text = "OK" : so.cboxType.Text = "Trade" : so.cboxDivision.Text = "System"
         so.txtAdd1.Text = "1 Show Lane" : so.txtTelNo.Text = "0123"
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Saying(Sub() click(so.btnAddNew)))
-        outlet = CStr(Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", "Showroom").Fields(0).Value)
-        trade = CStr(Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
+        outlet = CStr(s.Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", "Showroom").Fields(0).Value)
+        trade = CStr(s.Sql("SELECT SYSID FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "Trade").Fields(0).Value)
         ' (the order screen sets its VAT boxes to the fourth rate: a reduced and an exempt rate join
         ' the standard and zero rates in Currency Maint.)
         s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
@@ -157,7 +149,7 @@ Public Class FinanceJobs
         node.Checked = True
         s.Boxes.Run(Sub() f.SetAsInvoicedToolStripMenuItem.PerformClick())
         Assert.Equal("All Ticked Orders have been set as Invoiced.", s.Boxes.Said.Last())
-        Dim rs = Sql("SELECT ORDPROGRESS, INVOICED, INVBY FROM s3ORDERS WHERE SYSID = ?", ord)
+        Dim rs = s.Sql("SELECT ORDPROGRESS, INVOICED, INVBY FROM s3ORDERS WHERE SYSID = ?", ord)
         Assert.Equal({s3GBCode.cnstINVOICED, "True", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Contains("Invoiced)", f.tvOrds.Nodes.Cast(Of TreeNode)().Single(Function(t) CStr(t.Tag) = ord.ToString()).Text)
     End Sub
@@ -192,8 +184,8 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Adjustments (1)", f.lblCreditHead.Text)
         Assert.Equal({"30", "Door scratched"}, {f.lvAdjustments.Items(0).Text, f.lvAdjustments.Items(0).SubItems(1).Text})
-        Dim line = CStr(Sql("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930003).Fields(0).Value)
-        Dim rs = Sql("SELECT cCREDIT, cITEMID, cUSERID FROM s3CREDITADJUSTMENTS WHERE cORDERNO = ?", ord)
+        Dim line = CStr(s.Sql("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930003).Fields(0).Value)
+        Dim rs = s.Sql("SELECT cCREDIT, cITEMID, cUSERID FROM s3CREDITADJUSTMENTS WHERE cORDERNO = ?", ord)
         Assert.Equal({"30", line, s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         s.Boxes.Run(Sub() f.btnAddNew.PerformClick())
         Assert.Equal("Cannot Add the New Credit Adjustment value as there is already one Assigned to this item.", s.Boxes.Said.Last())
@@ -221,7 +213,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
         Assert.Equal({"You must give this Route a Name.", "Are you sure you want to Save this Route?", "The Route has been Saved."}, s.Boxes.Said.Skip(n))
         Assert.Contains("North", f.lviewRoutes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Assert.Equal("2", CStr(Sql("SELECT COUNT(*) FROM s3DISPROUTESWAYPOINTS w JOIN s3DISPROUTES r ON r.SYSID = w.rROUTEID WHERE r.rROUTENAME = ?", "North").Fields(0).Value))
+        Assert.Equal("2", CStr(s.Sql("SELECT COUNT(*) FROM s3DISPROUTESWAYPOINTS w JOIN s3DISPROUTES r ON r.SYSID = w.rROUTEID WHERE r.rROUTENAME = ?", "North").Fields(0).Value))
         f.txtRouteName.Text = "North"
         s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
         Assert.Equal("The Route Name you are trying to add already exists.", s.Boxes.Said.Last())
@@ -288,7 +280,7 @@ Public Class FinanceJobs
         p.txtCreditLimit.Text = "5000"
         p.txtAnnualAllow.Text = "50000"
         s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
-        Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+        s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
         Dim pm = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         s.Boxes.Run(Sub() pm.bbiCostCentres.PerformClick())
         Dim cc = Session.Find(Of frmPOCostCentres)(pm.xtcPurchasing.SelectedTabPage)
@@ -310,11 +302,11 @@ Public Class FinanceJobs
         su.txtAdd1.Text = "2 Yard Rd" : su.txtPostCode.Text = "CD3 4EF"
         s.Boxes.Run(Sub() su.btnAddNew.PerformClick())
         Assert.Equal({"Are you sure you want to Add these New Details?", "Save the New Supplier Details?"}, s.Boxes.Said.Skip(n))
-        supplier = CStr(Sql("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", "TIMB").Fields(0).Value)
+        supplier = CStr(s.Sql("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", "TIMB").Fields(0).Value)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pm.xtcPurchasing, {EventArgs.Empty})   ' (its tab closed)
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
-        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
-        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")
+        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 934009, 934008, 930004, 4, 2)
+        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sPACKSIZE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             934010, supplier, 934009, "TC-H1", "Hinge soft close", 2.5, 2, 1)
     End Sub
 
@@ -351,13 +343,13 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnOrderPO.PerformClick())
         Assert.Equal({"You must have at least one 'Order This P.O. Options' ticked before you can Order this Purchase Order.", "Order This Purchase Order?",
                       "You do not have any installed Printers. Either install one or choose another Order Option."}, s.Boxes.Said.Skip(n))
-        Assert.Equal("N", CStr(Sql("SELECT ISNULL(pORDERED, 'N') FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+        Assert.Equal("N", CStr(s.Sql("SELECT ISNULL(pORDERED, 'N') FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
     End Sub
 
     ' PO Invoicing lists the purchase order once ordered (as My PO's Order marks it); Set All Invoiced
     ' (confirmed) invoices its line in full.
     Private Sub InvoicePurchaseOrder()
-        Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
+        s.Sql("UPDATE s3POMAIN SET pORDERED = ?, pORDEREDDATETIME = ?, pPOORDEREDBY = ? WHERE pPONO = ?", "Y", Now.ToString("MM/dd/yyyy HH:mm"), s.Main.UserId, 1)
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmPOInv)(s.OpenBehindGate("Finance", "PO Invoicing"))
         s.Boxes.Run(Sub() f.btnRefresh.PerformClick())
@@ -367,7 +359,7 @@ Public Class FinanceJobs
         Assert.Equal(1, f.gvItems.RowCount)
         s.Boxes.Run(Sub() f.btnSetAllInv.PerformClick())
         Assert.Equal({"Are you sure you want to set all items as invoiced?"}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
+        Dim rs = s.Sql("SELECT fINVQTY, iPONO FROM agPOLINEINV")
         Assert.Equal({"10", "1"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
@@ -418,9 +410,9 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.lviewItems.Items(0).Checked = True)
         s.Boxes.Run(Sub() f.rbAuth.Checked = True)
         Assert.Equal({"The letters entered are not valid. Edit mode Aborted."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
+        Dim rs = s.Sql("SELECT pAUTH, pSTATUS, pAUTHBY FROM s3POLINE WHERE pPONO = ?", 1)
         Assert.Equal({"Y", "AUT", s.Main.UserId.ToString()}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
-        Assert.Equal("Y", CStr(Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
+        Assert.Equal("Y", CStr(s.Sql("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", 1).Fields(0).Value))
     End Sub
 
     ' All PO's lists the ordered purchase order; Un-Order (confirmed) takes it back to authorised, as
@@ -435,7 +427,7 @@ Public Class FinanceJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnUnOrder.PerformClick())
         Assert.Equal({"Mark this P.O. as Un-Ordered?", "The P.O.'s Ordered Status was Changed."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT ISNULL(pORDERED, 'N'), pSTATUS FROM s3POMAIN WHERE pPONO = ?", 1)
+        Dim rs = s.Sql("SELECT ISNULL(pORDERED, 'N'), pSTATUS FROM s3POMAIN WHERE pPONO = ?", 1)
         Assert.Equal({"N", "AUT"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
@@ -461,8 +453,8 @@ Public Class FinanceJobs
         f.dtpReqDelDate.Value = Today.AddDays(7)
         s.Boxes.Run(Sub() f.btnSavePO.PerformClick())
         Assert.Equal({"Item must have a Qty.", "Save this New Purchase Order?", "P.O. No 1 Saved and waiting for Authorisation."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
-        Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Dale Builders").Fields(0).Value)
+        Dim rs = s.Sql("SELECT m.pSUPPNAME, m.pCUSTNAME, m.pAUTH, m.pSTATUS, l.pCODE, l.pQTY, l.pVALUE FROM s3POMAIN m JOIN s3POLINE l ON l.pPONO = m.pPONO WHERE m.pPONO = ?", 1)
+        Dim cust = CStr(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Dale Builders").Fields(0).Value)
         Assert.Equal({supplier, cust, "N", "REQ", "TC-H1", "10", "25"}, Enumerable.Range(0, 7).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
     ' Assign Orders to Routes > Not Assigned lists the order keyed and put on hold through the order
@@ -493,8 +485,8 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnUpdateOrd.PerformClick())
         Assert.Equal({"Assign this Order with the Selected Scheduled Route?", "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List."}, s.Boxes.Said.Skip(n))
         Assert.DoesNotContain("SO" & ord, f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-        Assert.Equal(day, CDate(Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
-        Assert.Equal(route.Text, CStr(Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
+        Assert.Equal(day, CDate(s.Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
+        Assert.Equal(route.Text, CStr(s.Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
     End Sub
 
     ' The week of the route of the session on Deliveries/To Follows and Collection Notes (its Forward
@@ -526,8 +518,8 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnDespatchItems.PerformClick())
         Dim ask = "This will Mark all Ticked Items as Despatched and change the Status/Progress of each Order. Continue?"
         Assert.Equal({ask, "There are no Items Ticked.", ask, "There are Items Ticked on Days in the Future. Is This Correct?", "The Ticked Items have been Marked as Depatched."}, s.Boxes.Said.Skip(n))
-        Assert.Equal("2", CStr(Sql("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ? AND sDETPROG = ?", ord, s3GBCode.cnstDESPATCHED).Fields(0).Value))
-        Dim rs = Sql("SELECT ORDSTATUS, ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord)
+        Assert.Equal("2", CStr(s.Sql("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ? AND sDETPROG = ?", ord, s3GBCode.cnstDESPATCHED).Fields(0).Value))
+        Dim rs = s.Sql("SELECT ORDSTATUS, ORDPROGRESS FROM s3ORDERS WHERE SYSID = ?", ord)
         Assert.Equal({s3GBCode.cnstDELIVERED, s3GBCode.cnstDESPATCHED}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
@@ -597,7 +589,7 @@ Public Class FinanceJobs
     Public Sub PurchasingScreensOpen()
         EnterPurchasing()
         ' (as the document store's Add writes a document for the supplier)
-        Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             934020, "pricelist.pdf", ".pdf", 1, Now.ToString("MM/dd/yyyy H:mm"), s.Main.UserId, "Suppliers", "", "TIMB")
         Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
         Dim n = s.Boxes.Said.Count
@@ -638,14 +630,14 @@ Public Class FinanceJobs
     Public Sub PoCollationGeneratesThePO()
         EnterPurchasing()
         For Each part In {({"939620", "BASE900", "Base unit 900", "True"}), ({"939621", "KIT900", "Carcass kit 900", "True"}), ({"939622", "LEG100", "Cabinet leg", "False"})}
-            Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", part(0), part(0), part(1), part(2), part(2), 930001, part(3))
+            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", part(0), part(0), part(1), part(2), part(2), 930001, part(3))
         Next
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939623, 939620, 939621, 1)
-        Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939624, 939621, 939622, 4)
-        Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939625, 939622, 930004, 3, 2)
-        Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939623, 939620, 939621, 1)
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939624, 939621, 939622, 4)
+        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939625, 939622, 930004, 3, 2)
+        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
             939626, supplier, 939625, "TC-L1", "Leg 100mm", 2.5, 2, 5, 1, 1)
-        Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, supplier, 930004, 939622, "True")
+        s.Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939627, supplier, 930004, 939622, "True")
         EnterSelling()
         Sellable(939620, 300)
         Dim ord = LiveOrder("Elm Homes", "Kitchen 11", more:={"BASE900", "1"})
@@ -665,9 +657,9 @@ Public Class FinanceJobs
         Dim said = s.Boxes.Said.Skip(n).ToList()
         Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
         po = said.Last().Split(" "c).Last()
-        Dim rs = Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY, s3POMAIN.pSUPPNAME, s3POMAIN.pSTATUS FROM s3POMAIN JOIN s3POLINE ON s3POLINE.pPONO = s3POMAIN.pPONO WHERE s3POMAIN.pPONO = ?", po)
+        Dim rs = s.Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY, s3POMAIN.pSUPPNAME, s3POMAIN.pSTATUS FROM s3POMAIN JOIN s3POLINE ON s3POLINE.pPONO = s3POMAIN.pPONO WHERE s3POMAIN.pPONO = ?", po)
         Assert.Equal({"TC-L1", "4", supplier, "REQ"}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
-        Assert.Equal("True", CStr(Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
+        Assert.Equal("True", CStr(s.Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
     End Sub
 
     ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
@@ -715,13 +707,13 @@ Public Class FinanceJobs
         Dim n = s.Boxes.Said.Count
         NewCustomer("Ivy Lane Ltd", "")
         Assert.Equal({"Not all the box's have been filled in. Please check and Re-Save."}, s.Boxes.Said.Skip(n))
-        Assert.Equal("0", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd").Fields(0).Value))
+        Assert.Equal("0", CStr(s.Sql("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd").Fields(0).Value))
         Dim f = NewCustomer("Ivy Lane Ltd")
         Assert.Equal("New Customer Details Saved.", s.Boxes.Said.Last())
-        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, STATUS, TYPE FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd")
+        Dim rs = s.Sql("SELECT SYSID, CUSTOMERNO, STATUS, TYPE FROM s3CUSTOMER WHERE NAME = ?", "Ivy Lane Ltd")
         Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
         Assert.Equal({"1", trade}, {CStr(rs.Fields("STATUS").Value), CStr(rs.Fields("TYPE").Value)})
-        Assert.Equal("3", CStr(Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
+        Assert.Equal("3", CStr(s.Sql("SELECT COUNT(*) FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ? AND POSTCODE = ?", rs.Fields("SYSID").Value, "AB1 2CD").Fields(0).Value))
     End Sub
 
     ' What selling needs besides the customer, as Ranges, Colours, Stock Records and Sales Order
@@ -734,14 +726,14 @@ Public Class FinanceJobs
         EnterStock()
         If selling Then Return
         selling = True
-        Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
-        Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
-        Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
+        s.Sql("UPDATE s3RANGES SET rAVAILABLE = ?, rCATTYPE = ? WHERE SYSID = ?", "True", 1, 930004)
+        s.Sql("UPDATE s3COLOURS SET cAVAILABLE = ? WHERE SYSID = ?", "True", 930005)
+        s.Sql("INSERT INTO s3RANGEDEFCARC (SYSID, RANGEID, COLOURID, cDEFAULT) VALUES (?, ?, ?, ?)", 939001, 930004, 930005, "True")
         For Each st In {930002, 930003}
             Sellable(st, 100)
         Next
         For Each level In {"2", "4", "5", "6", "7"}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
+            s.Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
@@ -754,11 +746,11 @@ Public Class FinanceJobs
     ' A stock item made one to sell, as Stock Records saves it: published for kitchens, in the
     ' colour, and (where a price is given) priced in the range.
     Private Sub Sellable(ByVal st As Integer, Optional ByVal price As Integer = 0)
-        Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
-        Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
-        If price <> 0 Then Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, price, price \ 2)
+        s.Sql("INSERT INTO s3STOCKMASTER (SYSID, sKBBTYPE) VALUES (?, ?)", st, 1)
+        s.Sql("UPDATE s3STOCKDESCRIPTION SET sPUBLISH = ? WHERE SYSID = ?", "True", st)
+        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX) VALUES (?, ?, ?)", st + 100, st, 600)
+        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", st + 200, 930005, st)
+        If price <> 0 Then s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", st + 300, st, 930004, price, price \ 2)
     End Sub
 
     ' Sales Orders > New Order > Start New: the customer (added in Customers) found and used for the
@@ -834,9 +826,9 @@ Public Class FinanceJobs
     ' is for every order type), saved. The post codes' grid references come with the post code
     ' list: no screen enters them.
     Private Sub KeyRoute(ByVal name As String)
-        If CInt(Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
-            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
-            Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+        If CInt(s.Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
+            s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+            s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
         End If
         Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
         s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
@@ -901,10 +893,10 @@ Public Class FinanceJobs
         Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
         Assert.Equal({"All current Information will be cleared. Make sure you have Saved any changes." & vbNewLine & "Continue and Start a New Order?",
                       "Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
-        Dim cust = CStr(Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
-        Dim rs = Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
+        Dim cust = CStr(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", "Hart Homes").Fields(0).Value)
+        Dim rs = s.Sql("SELECT o.CUSTID, o.DELID, o.SALESOUTLET, i.sCUSTREF, i.sDEFRANGE, t.sLEVEL1 FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERTYPE t ON t.sORDID = o.SYSID WHERE o.SYSID = ?", ord)
         Assert.Equal({cust, cust, outlet, "Kitchen 1", "930004", "1"}, Enumerable.Range(0, 6).Select(Function(i) CStr(rs.Fields(i).Value)))
-        rs = Sql("SELECT sITEM, sQTY, sRANGE, sCARCASS, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sITEM", ord)
+        rs = s.Sql("SELECT sITEM, sQTY, sRANGE, sCARCASS, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sITEM", ord)
         Assert.Equal({"930002", "2", "930004", "930005", "100"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
         rs.MoveNext()
         Assert.Equal({"930003", "1"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -915,7 +907,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
         Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
         Assert.Equal({"Live Order", "Amend Over"}, {f.txtOrdStatus.Text, f.txtOrdProgress.Text})
-        rs = Sql("SELECT o.ORDSTATUS, t.rROUTENAME, i.sACTDATE, d.dDATE FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERSCHEDROUTES r ON r.oORDERID = o.SYSID " &
+        rs = s.Sql("SELECT o.ORDSTATUS, t.rROUTENAME, i.sACTDATE, d.dDATE FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERSCHEDROUTES r ON r.oORDERID = o.SYSID " &
                  "JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE o.SYSID = ?", ord)
         Assert.Equal({s3GBCode.cnstLIVEORDER, "Granite"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
         Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
@@ -943,7 +935,7 @@ Public Class FinanceJobs
         f.gvCCodes.SelectRow(row)
         s.Boxes.Run(Sub() f.btnAssignCostCode.PerformClick())
         Assert.Equal({"The new cost centre code already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
+        Dim rs = s.Sql("SELECT c.DESCRIPTION, c.bENABLED FROM s3COSTCENTREUSERS u JOIN s3COSTCENTRES c ON c.SYSID = u.cCOSTCENTREID WHERE c.CODE = ? AND u.cUSERID = ?", "WKS", s.Main.UserId)
         Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
@@ -992,7 +984,7 @@ Public Class FinanceJobs
         f.chkboxWed.Checked = True
         s.Boxes.Run(Sub() f.btnSaveSched.PerformClick())
         Assert.Equal({"You must tick at least one day to accompany the Route Schedule Choice.", "Save this Route Schedule?", "The Route Schedule has been Saved."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID JOIN s3DISPROUTES r ON r.SYSID = i.sSCHEDID WHERE r.rROUTENAME = ?", "South")
+        Dim rs = s.Sql("SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID JOIN s3DISPROUTES r ON r.SYSID = i.sSCHEDID WHERE r.rROUTENAME = ?", "South")
         Assert.Equal("4", CStr(rs.Fields(0).Value))
     End Sub
 End Class

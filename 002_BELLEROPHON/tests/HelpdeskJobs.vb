@@ -11,14 +11,6 @@ Public Class HelpdeskJobs
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
     Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
@@ -61,14 +53,14 @@ Public Class HelpdeskJobs
         Dim f = Session.Find(Of frmCustom)(OpenFresh("User Options", "My Customisation"))
         Assert.Equal("No default set.", f.txtDefLBLPrint.Text)
         f.cboxSysMainCol.SelectedItem = "Black"
-        Assert.Equal("Black", CStr(Sql("SELECT SKINNAME FROM s3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields("SKINNAME").Value))
+        Assert.Equal("Black", CStr(s.Sql("SELECT SKINNAME FROM s3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields("SKINNAME").Value))
         Assert.Equal("SkinNav:Black", s.Main.nbcMain.PaintStyleName)
     End Sub
 
     ' My System Alerts lists the unread messages the system sent the user, and puts them on its calendar.
     <Fact>
     Public Sub MySystemAlertsListsTheSystemsMessages()
-        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmSysAlerts)(OpenFresh("User Options", "My System Alerts"))
@@ -81,7 +73,7 @@ Public Class HelpdeskJobs
     ' My User Interaction lists another user's message; clicking it shows it and marks it read.
     <Fact>
     Public Sub MyUserInteractionShowsAMessageAndMarksItRead()
-        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?)",
             900002, s.Main.UserId, s.Main.UserId, "Lunch at one?", Today.ToString("MM/dd/yyyy"), "01/01/1900 11:00:00", "False")
         ' (the program keeps this tab for the session: once closed it does not open again)
         Dim f = Session.Find(Of frmUserInteraction)(s.Open("User Options", "My User Interaction"))
@@ -90,13 +82,13 @@ Public Class HelpdeskJobs
         Assert.Equal("System Administrator", CStr(f.grdMessages.Rows(0).Cells("From").Value))
         s.Boxes.Run(Sub() Invoke(f.grdMessages, "OnCellClick", New DataGridViewCellEventArgs(0, 0)))
         Assert.Equal("Lunch at one?", f.txtMessage.Text)
-        Assert.True(CBool(Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
+        Assert.True(CBool(s.Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
     End Sub
 
     ' The Report Creation Tool offers the fields of agREPORTFIELDS to its formulas and totals.
     <Fact>
     Public Sub ReportCreationToolOffersTheReportFields()
-        Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sFRFIELD, sTABLE) VALUES (?, ?, ?)", 900003, "Job No", "agHELPDESKJOBS")
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sFRFIELD, sTABLE) VALUES (?, ?, ?)", 900003, "Job No", "agHELPDESKJOBS")
         Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
         Dim fields = DirectCast(f.lookupFormulaField.Properties.DataSource, DataTable)
         Assert.Equal({"Job No"}, fields.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sFRFIELD"))))
@@ -139,7 +131,7 @@ Public Class HelpdeskJobs
         Dim refresh = "There was an error refreshing the field list."
         Assert.Equal({"Report Saved Successfully"}, said.Where(Function(x) x <> refresh))
         Assert.Equal("Open jobs", f.lblReportName.Text)
-        Dim saved = Function() Sql("SELECT iREPORT FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
+        Dim saved = Function() s.Sql("SELECT iREPORT FROM agREPORTS WHERE sFILENAME = ?", "Open jobs")
         Assert.False(saved().EOF OrElse IsDBNull(saved().Fields("iREPORT").Value))
         Dim detail As New DevExpress.XtraReports.UI.DetailBand With {.Name = "Detail"}
         detail.Controls.Add(New DevExpress.XtraReports.UI.XRLabel With {.Name = "lblWeek", .Text = "Week 12"})
@@ -203,7 +195,7 @@ Public Class HelpdeskJobs
         Assert.Empty(WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
         IO.Directory.Delete(folder, True)
         Dim id = CInt(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Jobs by type"), "ID"))
-        Assert.Equal("Jobs by type", Text.Encoding.ASCII.GetString(DirectCast(Sql("SELECT rREPORT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields(0).Value, Byte())))
+        Assert.Equal("Jobs by type", Text.Encoding.ASCII.GetString(DirectCast(s.Sql("SELECT rREPORT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields(0).Value, Byte())))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() store.xtcReports.SelectedTabPage = store.xtpRepGroups)
         store.btnCreateGroup.Text = "Help Desk"
@@ -236,7 +228,7 @@ Public Class HelpdeskJobs
         Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.xtcReports.SelectedTabPage)
         Assert.Equal({"@START=03/01/2024", "@TYPE=TRADE"}, viewer.ParameterFieldInfo.Cast(Of CrystalDecisions.Shared.ParameterField)().
             Where(Function(p) p.Name <> "@END").Select(Function(p) p.Name & "=" & CStr(p.CurrentValues(0).Value)))
-        Assert.Equal("1", CStr(Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields("iRUNCOUNT").Value))
+        Assert.Equal("1", CStr(s.Sql("SELECT iRUNCOUNT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields("iRUNCOUNT").Value))
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Jobs by type " & Guid.NewGuid().ToString("N") & ".pdf")
         DirectCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, file)
         Try
@@ -265,7 +257,7 @@ Public Class HelpdeskJobs
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
         Assert.All(s.Boxes.Said.Skip(n), Sub(m) Assert.StartsWith("Error sending", m))
-        Dim rs = Sql("SELECT j.sDESC, j.sNOTES, j.iASSIGNEDTO, p.sPRIORITY, t.sSTATUS FROM agHELPDESKJOBS j JOIN agHELPDESKPRIORITY p ON p.SYSHELPDESKPRIORITY = j.iPRIORITY JOIN agHELPDESKSTATUS t ON t.SYSHELPDESKSTATUS = j.iSTATUS")
+        Dim rs = s.Sql("SELECT j.sDESC, j.sNOTES, j.iASSIGNEDTO, p.sPRIORITY, t.sSTATUS FROM agHELPDESKJOBS j JOIN agHELPDESKPRIORITY p ON p.SYSHELPDESKPRIORITY = j.iPRIORITY JOIN agHELPDESKSTATUS t ON t.SYSHELPDESKSTATUS = j.iSTATUS")
         Assert.Equal({"Printer jammed", "Paper stuck in tray 2", "1", "HIGH", "OPEN"}, Enumerable.Range(0, 5).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal(1, jobs.gridviewJobs.RowCount)
         Assert.Equal("Printer jammed", CStr(jobs.gridviewJobs.GetRowCellValue(0, "Job Desc")))
@@ -275,7 +267,7 @@ Public Class HelpdeskJobs
     ' of each list, Save New, Yes), with what its lists need entered once on System Options: a sales
     ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance). Gives its number.
     Private Function NewCustomer(ByVal name As String, ByVal address As String) As Integer
-        If CInt(Sql("SELECT COUNT(*) FROM s3SALESOUTLETS").Fields(0).Value) = 0 Then
+        If CInt(s.Sql("SELECT COUNT(*) FROM s3SALESOUTLETS").Fields(0).Value) = 0 Then
             Dim m = SysMenu()
             s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
             Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
@@ -324,7 +316,7 @@ Public Class HelpdeskJobs
     ' user of his own (Create User, Save User), then added to the department on the Help Desk's
     ' Maintenance page (Add User). Gives his staff SYSID.
     Private Function SecondUser() As Integer
-        Dim bob = Function() Sql("SELECT h.iSTAFFSYSID FROM agHELPDESKUSERS h JOIN s3STAFF st ON st.SYSID = h.iSTAFFSYSID WHERE st.SURNAME = ?", "Brown")
+        Dim bob = Function() s.Sql("SELECT h.iSTAFFSYSID FROM agHELPDESKUSERS h JOIN s3STAFF st ON st.SYSID = h.iSTAFFSYSID WHERE st.SURNAME = ?", "Brown")
         If Not bob().EOF Then Return CInt(bob().Fields(0).Value)
         Dim m = SysMenu()
         s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
@@ -386,7 +378,7 @@ Public Class HelpdeskJobs
         jobs.comboboxAssigned.SelectedItem = "System Administrator"
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
-        Dim saved = Function(column As String) Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
+        Dim saved = Function(column As String) s.Sql("SELECT " & column & " AS v FROM agHELPDESKJOBS WHERE sDESC = ?", "Boiler leaking").Fields("v").Value
         Assert.Equal({"Customer", CStr(bolt)}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
 
         ' later, from Help Desk opened again: assign it to Bob and mark it being actioned
@@ -406,7 +398,7 @@ Public Class HelpdeskJobs
                      s.Boxes.Said.Skip(n).Select(Function(x) x.Split({Environment.NewLine}, StringSplitOptions.None)(0)))
         Assert.Equal("New", cs.barbttnNew.Caption)
         Assert.Equal(bob, CInt(saved("iASSIGNEDTO")))
-        Assert.Equal("BEING ACTIONED", CStr(Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
+        Assert.Equal("BEING ACTIONED", CStr(s.Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
         Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
 
         ' close it
@@ -421,7 +413,7 @@ Public Class HelpdeskJobs
     ' The System Administrator may change the estimated completion dates: Change Est Date ticked
     ' for them on the Help Desk's Maintenance page (department users), Save (once).
     Private Sub AllowEstDates()
-        If CBool(Sql("SELECT COUNT(*) FROM agHELPDESKUSERS WHERE iUSERID = ? AND bCHGESTCOMPDATES = 'True'", s.Main.UserId).Fields(0).Value) Then Return
+        If CBool(s.Sql("SELECT COUNT(*) FROM agHELPDESKUSERS WHERE iUSERID = ? AND bCHGESTCOMPDATES = 'True'", s.Main.UserId).Fields(0).Value) Then Return
         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
         Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
@@ -448,7 +440,7 @@ Public Class HelpdeskJobs
         jobs.txtJobDesc.Text = desc
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
-        Return CInt(Sql("SELECT iJOBNO FROM agHELPDESKJOBS WHERE sDESC = ?", desc).Fields(0).Value)
+        Return CInt(s.Sql("SELECT iJOBNO FROM agHELPDESKJOBS WHERE sDESC = ?", desc).Fields(0).Value)
     End Function
 
     ' Help Desk's schedule shows the department's open jobs on their completion dates; the ribbon's
@@ -519,7 +511,7 @@ Public Class HelpdeskJobs
     <Fact>
     Public Sub CustomersShowsTheFirstCustomer()
         NewCustomer("Acme Ltd", "1 High St")
-        Dim first = Sql("SELECT c.NAME, a.ADDRESS1 FROM s3CUSTOMER c JOIN s3CUSTOMERADDRESSES a ON a.CUSTOMERID = c.SYSID WHERE c.CUSTOMERNO = (SELECT MIN(CUSTOMERNO) FROM s3CUSTOMER)")
+        Dim first = s.Sql("SELECT c.NAME, a.ADDRESS1 FROM s3CUSTOMER c JOIN s3CUSTOMERADDRESSES a ON a.CUSTOMERID = c.SYSID WHERE c.CUSTOMERNO = (SELECT MIN(CUSTOMERNO) FROM s3CUSTOMER)")
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Customers").ToList()
             p.Dispose()
         Next
@@ -527,7 +519,7 @@ Public Class HelpdeskJobs
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal({CStr(first.Fields(0).Value), CStr(first.Fields(1).Value)}, {f.txtCustName.Text, f.txtAdd1.Text})
-        Assert.Equal("Customer Records (" & CStr(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
+        Assert.Equal("Customer Records (" & CStr(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER").Fields("n").Value) & ")", f.lblCustCount.Text)
     End Sub
 
     ' System Options opens as a tab with the trial's own items (the licence hides the others), and
@@ -579,7 +571,7 @@ Public Class HelpdeskJobs
     ' Toggle Show Help turns the help on and off for the user, kept in s3USER.
     <Fact>
     Public Sub ToggleShowHelpSavesTheUsersChoice()
-        Dim saved = Function() CBool(Sql("SELECT showhelp FROM s3USER WHERE SYSID = ?", s.Main.UserId).Fields("showhelp").Value)
+        Dim saved = Function() CBool(s.Sql("SELECT showhelp FROM s3USER WHERE SYSID = ?", s.Main.UserId).Fields("showhelp").Value)
         s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())
         Assert.True(s.Main.BarCheckItem1.Checked AndAlso s3GBCode.cnstShowHelp AndAlso saved())
         s.Boxes.Run(Sub() s.Main.BarCheckItem1.PerformClick())

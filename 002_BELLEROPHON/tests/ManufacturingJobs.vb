@@ -116,8 +116,8 @@ Public Class ManufacturingJobs
     ' customer type the first user ships with), and the credit and manager codes the lists offer,
     ' reference data no screen enters.
     Private Sub NewCustomer(ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
-        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
+        s.Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
+        s.Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
@@ -262,10 +262,10 @@ Public Class ManufacturingJobs
         If selling Then Return
         selling = True
         For Each level In {"2", "4", "5", "6", "7"}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
+            s.Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
@@ -462,16 +462,8 @@ Public Class ManufacturingJobs
         Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
     End Function
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     Private Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
-        Dim rs = Sql(text, values)
+        Dim rs = s.Sql(text, values)
         Dim l As New List(Of String)
         While Not rs.EOF
             l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(i) Convert.ToString(rs.Fields(i).Value).Trim())))
@@ -690,7 +682,7 @@ Public Class ManufacturingJobs
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
         ' this minute only once the minute has passed)
-        Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
@@ -755,12 +747,12 @@ Public Class ManufacturingJobs
         Item("DU600", "Dresser unit 600", "Dresser unit 600", "Units", 600, 720, 560, colour:=Nothing)
         Bom("DU600", "EP720", 1)
         Bom("DU600", "DF500", 2)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -789,11 +781,11 @@ Public Class ManufacturingJobs
         Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
         Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
         Bom("GU500", "MU720", 1)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900741, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")

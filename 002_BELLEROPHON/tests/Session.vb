@@ -66,6 +66,20 @@ Public MustInherit Class Session
         Return Boxes.Said.Skip(n).ToList()
     End Function
 
+    ' Runs a statement on the session's connection, its values given as parameters (?).
+    Public Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = Main.myConnection, .CommandText = text}
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        Return cmd.Execute()
+    End Function
+
+    ' The first column of a query's first row, as text.
+    Public Function Scalar(ByVal text As String, ParamArray values() As Object) As String
+        Return CStr(Sql(text, values).Fields(0).Value)
+    End Function
+
     ' The first control of type T on a tab page, searched through its children.
     Public Shared Function Find(Of T As Control)(ByVal parent As Control) As T
         For Each c As Control In parent.Controls

@@ -12,14 +12,6 @@ Public Class SharedFaults
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
     Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
         Dim done = False
@@ -50,7 +42,7 @@ Public Class SharedFaults
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() s.Main.BeginInvoke(click, link))
         Assert.Contains(s.Boxes.Said.Skip(n), Function(m) m.Contains("does not exist"))
-        Assert.True(CInt(Sql("SELECT COUNT(*) AS N FROM agUNHANDLEDEXCEPTIONS WHERE vERRMESSAGE LIKE ?", "%does not exist%").Fields("N").Value) > 0)
+        Assert.True(CInt(s.Sql("SELECT COUNT(*) AS N FROM agUNHANDLEDEXCEPTIONS WHERE vERRMESSAGE LIKE ?", "%does not exist%").Fields("N").Value) > 0)
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My CRM Alerts").ToList()
             p.Dispose()
         Next
@@ -59,11 +51,11 @@ Public Class SharedFaults
     ' Customer Services > Log Scheduler shows each day's jobs in its box, today's in the first.
     <Fact>
     Public Sub LogSchedulerShowsTodaysJobs()
-        Sql("INSERT INTO s3CUSTSERVICESTATUS (SYSID, cSTATUS) VALUES (?, ?)", 910001, "OPEN")
-        Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 910011, "CR", "Change request")
-        Sql("INSERT INTO s3CUSTSERVICEPRIORITY (SYSID, cPRIORITY, cDAYS) VALUES (?, ?, ?)", 910012, "HIGH", 2)
+        s.Sql("INSERT INTO s3CUSTSERVICESTATUS (SYSID, cSTATUS) VALUES (?, ?)", 910001, "OPEN")
+        s.Sql("INSERT INTO s3CUSTSERVICEREQTYPE (SYSID, cREQCODE, cREQDESC) VALUES (?, ?, ?)", 910011, "CR", "Change request")
+        s.Sql("INSERT INTO s3CUSTSERVICEPRIORITY (SYSID, cPRIORITY, cDAYS) VALUES (?, ?, ?)", 910012, "HIGH", 2)
         ' as Help Me logs a job: the priority's id in cPRIORITY and cDAYSTOCOMP
-        Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cESTJOBDATE, cLASTUPDDATE, cSTATUS, cREQTYPE, cPRIORITY, cDAYSTOCOMP) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3CUSTSERVICE (SYSID, cJOBNO, cESTJOBDATE, cLASTUPDDATE, cSTATUS, cREQTYPE, cPRIORITY, cDAYSTOCOMP) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             910002, 910002, Today.ToString("MM/dd/yyyy"), Today.ToString("MM/dd/yyyy"), 910001, 910011, 910012, 910012)
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmCustServSched)(s.OpenBehindGate("Customer Services", "Log Scheduler"))
@@ -77,18 +69,18 @@ Public Class SharedFaults
     ' Finance > Purchasing opens its menu for a user whose staff record has purchasing power.
     <Fact>
     Public Sub PurchasingOpensForAUserWithPurchasingPower()
-        Dim staffId = CStr(Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
-        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "910003", s.Main.UserId)
+        Dim staffId = CStr(s.Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
+        s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "910003", s.Main.UserId)
         Try
-            Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 5000, 50000, "False")
-            Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 910005, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+            s.Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 5000, 50000, "False")
+            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 910005, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
             Dim n = s.Boxes.Said.Count
             Dim page = s.OpenBehindGate("Finance", "Purchasing")
             Assert.Equal("Purchasing", page.Text)
             Assert.IsType(Of myPurchasingMenu)(page.Controls(0))
             Assert.Empty(s.Boxes.Said.Skip(n))
         Finally
-            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+            s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
         End Try
     End Sub
 
@@ -136,9 +128,9 @@ Public Class SharedFaults
                                                     If d.Visible Then d.BtnCancel.PerformClick()
                                                 End Sub)
         Next
-        Dim groupId = Function(name As String) CStr(Sql("SELECT sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sGROUPNAME = ?", name).Fields(0).Value)
+        Dim groupId = Function(name As String) CStr(s.Sql("SELECT sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sGROUPNAME = ?", name).Fields(0).Value)
         For Each r In {({"910008", "Saws", "S2", "Rip"}), ({"910009", "Edgers", "E1", "Edge"}), ({"910010", "Saws", "S1", "Cross cut"})}
-            Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), groupId(r(1)), r(2), r(3), 1)
+            s.Sql("INSERT INTO s3ROUTESTAGES (SYSID, rGROUPID, rROUTECODE, rROUTEDESCRIPTION, rROUTECOST) VALUES (?, ?, ?, ?, ?)", r(0), groupId(r(1)), r(2), r(3), 1)
         Next
         Dim f = Session.Find(Of frmRoutes)(s.OpenBehindGate("Stock & M.R.P", "Routes New"))
         Assert.Equal({"E1", "S1", "S2"}, Enumerable.Range(0, f.GvRoutes.RowCount).Select(Function(i) CStr(f.GvRoutes.GetRowCellValue(i, "Code"))))

@@ -13,18 +13,6 @@ Public Class StockJobs
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
-    Private Function Scalar(ByVal text As String, ParamArray values() As Object) As String
-        Return CStr(Sql(text, values).Fields(0).Value)
-    End Function
-
     ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
     ' group becomes the active one, as its header's click makes it, and the link is clicked.
     Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
@@ -65,7 +53,7 @@ Public Class StockJobs
         f.txtSuppCode.Text = code
         f.txtAdd1.Text = "1 Mill Lane"
         Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Return Scalar("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", code)
+        Return s.Scalar("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", code)
     End Function
 
     ' A supplier tagged against an item's range on the Stock Records Ranges tab (the item's first, so
@@ -97,19 +85,19 @@ Public Class StockJobs
     ' account code the user may use) is written as the Finance tests write it, no screen here entering
     ' it. Gives the order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
-        If Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
-            Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
-            Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
-            Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
-            Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
-            Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
+        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
+            s.Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
+            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+            s.Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
+            s.Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
+            s.Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
         End If
-        If Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
+        If s.Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
             ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
             ' item of each list, Save New), with what its lists need entered on System Options: a sales
             ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
             Dim m = SysMenu()
-            If Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
+            If s.Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
                 s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
                 Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
                 outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
@@ -137,9 +125,9 @@ Public Class StockJobs
             Next
             Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
         End If
-        Dim staffId = Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
+        Dim staffId = s.Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
         Dim no As String = Nothing
-        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
+        s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
         Try
             Dim menu = Session.Find(Of myPurchasingMenu)(OpenFresh("Finance", "Purchasing"))
             s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
@@ -156,7 +144,7 @@ Public Class StockJobs
             f.chkReqDelDate.Checked = True
             f.dtpReqDelDate.Value = Today.AddDays(1)
             Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
-            no = Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
+            no = s.Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
             Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
             ' authorised: the buyer made an authoriser in Purchase Management (once), then Authorise
             ' PO's, in edit mode (two letters of the password), authorises the order's line
@@ -179,13 +167,13 @@ Public Class StockJobs
             Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
             s.Boxes.Run(Sub() a.lviewItems.Items(0).Checked = True)
             Assert.Empty(s.Saying(Sub() a.rbAuth.Checked = True))
-            Assert.Equal("Y", Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
+            Assert.Equal("Y", s.Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
         Finally
-            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+            s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
         End Try
-        Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
-        Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
-        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
+        s.Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
+        s.Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
+        s.Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
         Return no
     End Function
 
@@ -200,7 +188,7 @@ Public Class StockJobs
 
     ' The id of a range, by its name.
     Private Function RangeId(ByVal name As String) As String
-        Return Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
+        Return s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
     End Function
 
     ' A published stock item with one range, entered as a user does: its stock type (Stock Types, code
@@ -239,7 +227,7 @@ Public Class StockJobs
         Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
         Edit(f, f.lLpInR, "20")
-        Return CInt(Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
+        Return CInt(s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
     End Function
 
     ' A click on a Stock Records field that opens its edit box, the value typed and Enter pressed.
@@ -275,7 +263,7 @@ Public Class StockJobs
 
     ' The moves logged for an item, oldest first: type and quantity, and the levels before and after.
     Private Function Moves(ByVal stockId As Integer) As List(Of String)
-        Dim rs = Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
+        Dim rs = s.Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
         Dim found As New List(Of String)
         While Not rs.EOF
             found.Add(String.Format("{0} {1}: current {2} -> {3}, on order {4} -> {5}, unallocated {6} -> {7}", Enumerable.Range(0, 8).Select(Function(i) rs.Fields(i).Value).ToArray()))
@@ -325,7 +313,7 @@ Public Class StockJobs
         f.txtCode.Text = "BOARD"
         f.txtDesc.Text = "Boards"
         Assert.Empty(s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Assert.Equal("Boards", Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
+        Assert.Equal("Boards", s.Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
         Assert.Contains("BOARD", Enumerable.Range(0, f.GridViewStockTypes.RowCount).Select(Function(i) CStr(f.GridViewStockTypes.GetRowCellValue(i, "Type Code"))))
         f.txtDesc.Text = "Boards again"
         Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
@@ -340,7 +328,7 @@ Public Class StockJobs
         f.tbDescription.Text = "Light beech"
         f.ChkAvailable.Checked = True
         Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() f.btAdd.PerformClick()))
-        Assert.Equal("BEE", Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
+        Assert.Equal("BEE", s.Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
         f.tbColourName.Text = "Walnut"
         Assert.Equal({"Make sure all fields are filled corectly."}, s.Saying(Sub() f.btAdd.PerformClick()))
     End Sub
@@ -370,9 +358,9 @@ Public Class StockJobs
         f.txtSuppCode.Text = "TIM01"
         f.txtAdd1.Text = "1 Mill Lane"
         Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Assert.Equal("Timber Co", Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
+        Assert.Equal("Timber Co", s.Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
         Assert.Equal("TIM01", f.lblSUPPCODE.Text)
-        Assert.Equal(CStr(s.Main.UserId), Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
+        Assert.Equal(CStr(s.Main.UserId), s.Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
         Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
@@ -387,7 +375,7 @@ Public Class StockJobs
             f.tbNewItem.Text = code
             Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
         Next
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
         f.tbNewItem.Text = "CAB600"
         Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Click(f.btAddNewItem))
         f.chkUnpublish.Checked = True
@@ -403,12 +391,12 @@ Public Class StockJobs
         f.EditBox.Text = "Cabinet 600 wide"
         s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
-        Assert.Equal("Cabinet 600 wide", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
+        Assert.Equal("Cabinet 600 wide", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
         Dim said = Click(f.btCopyCode)
         Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
-        Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
+        Assert.Equal("Cabinet 601", s.Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
 
     ' Stock Records finds an item in edit mode, its code typed in and searched for.
@@ -450,7 +438,7 @@ Public Class StockJobs
         Reveal(f.lvRangeLevels)
         f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
         Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
-        Assert.Equal(Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), s.Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
         Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
         Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
@@ -472,8 +460,8 @@ Public Class StockJobs
         f.tbNewSuppCode.Text = "R-800"
         f.tbNewSuppDesc.Text = "Runner 800"
         Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
-        Dim r = Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
-        Assert.Equal({"Runner 800", supplierId, Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+        Dim r = s.Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
+        Assert.Equal({"Runner 800", supplierId, s.Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
     ' Stock Records' Structure tab: a new item's structure takes its sizes through the edit box, each
@@ -492,7 +480,7 @@ Public Class StockJobs
             f.EditBox.Text = size.Value
             s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
-        Dim r = Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
+        Dim r = s.Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
         Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
@@ -504,7 +492,7 @@ Public Class StockJobs
         Dim part = StockItemWithARange(78, "HINGE5", "Steel")
         ' the part's range costs 8 (no screen shows a way to enter a range's cost price: Stock Records
         ' hides its Lift Cost and Copy Cost buttons)
-        Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
+        s.Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
         ' a colour (Colours), given to the item on its Colours tab; two of the part on its BOM tab
         Dim c = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
         c.tbColourName.Text = "Sage"
@@ -520,10 +508,10 @@ Public Class StockJobs
         s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedItem = "Unhanded"
         Assert.Empty(Click(f.btAddSubFromCode))
-        Assert.Equal("2", Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
+        Assert.Equal("2", s.Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
         Assert.Empty(Click(f.btCostCurrent))
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
-        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
+        Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
@@ -541,14 +529,14 @@ Public Class StockJobs
         Assert.Equal(1, f.gvLocations.RowCount)
         Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
         Tick(f.chkboxShowLocsForItem)
-        Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
+        Assert.Equal(CInt(s.Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
         Tick(f.chkboxShowLocsForItem)
         Assert.Equal("BINSHELF1", CStr(f.gvLocations.GetRowCellValue(0, "BASE")))
         f.gvLocations.FocusedRowHandle = 0
         f.txtQty.Value = -2
         Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
+        Assert.Equal("3", s.Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
         Assert.Equal({"BOOK IN 5: current 0 -> 5, on order 0 -> 0, unallocated 0 -> 0",
                       "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(id))
     End Sub
@@ -597,8 +585,8 @@ Public Class StockJobs
         Assert.Equal(8, CInt(row.Cells("Expected").Value))
         row.Cells(7).Value = 7
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, s.Saying(Sub() f.btUpdate.PerformClick()))
-        Assert.Equal("7", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
-        Assert.Equal("7", Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+        Assert.Equal("7", s.Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
+        Assert.Equal("7", s.Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
         Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(id).Last())
     End Sub
 
@@ -659,11 +647,11 @@ Public Class StockJobs
         Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
         Assert.Contains("Codes Added: 1", said.Last())
         Assert.Contains("Codes Skipped: 1", said.Last())
-        Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
-        Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
-        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
-        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
-        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        Dim id = s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
+        Assert.Equal("Shaker door 715", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
+        Assert.Equal("45.5", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
+        Assert.Equal("SD-715", s.Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
         IO.File.Delete(file)
     End Sub
 
@@ -678,7 +666,7 @@ Public Class StockJobs
         Supplier("HGS", "Hinge Supplies")
         StockSupplier("HINGE9", "Standard", "Hinge Supplies", "HG-9", "Hinge 9", "3", "2")
         Dim po = PurchaseOrder("Hinge Supplies", "HINGE9", 6, "HGS-6")
-        Dim line = Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
+        Dim line = s.Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
 
         Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
@@ -696,7 +684,7 @@ Public Class StockJobs
         s.Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, s.Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
-        Assert.Equal(Scalar("SELECT SYSID FROM s3POMAIN WHERE pPONO = ?", po), Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3POMAIN WHERE pPONO = ?", po), s.Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -709,8 +697,8 @@ Public Class StockJobs
         Dim no As New MessageBoxes(2)   ' no labels printed
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?"}, no.Said)
-        Assert.Equal("MIS", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
-        Assert.Equal("ORD", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
+        Assert.Equal("MIS", s.Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("ORD", s.Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
         s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
         Assert.Equal("2", f.tbReq.Text)
         f.tbQTYREC.Text = "2"
@@ -718,14 +706,14 @@ Public Class StockJobs
         no = New MessageBoxes(2)
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
-        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", line)))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
-        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
+        Assert.Equal(6, CInt(s.Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", line)))
+        Assert.Equal("REC", s.Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("REC", s.Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
+        Dim levels = s.Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal({"GOODS IN 4: current 0 -> 4, on order 6 -> 2, unallocated 0 -> 4",
                       "GOODS IN 2: current 4 -> 6, on order 2 -> 0, unallocated 4 -> 6"}, Moves(id))
-        Assert.Equal("DN-77", Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
+        Assert.Equal("DN-77", s.Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
     End Sub
 
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
@@ -783,9 +771,9 @@ Public Class StockJobs
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
-        Dim group = Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
+        Dim group = s.Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
         Assert.Equal(DefaultGroupId(), group)
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
@@ -823,7 +811,7 @@ Public Class StockJobs
         Assert.Empty(s.Saying(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
     End Sub
 
     ' Ranges adds two ranges, each with the price group and catalogue type picked from their lists,
@@ -843,7 +831,7 @@ Public Class StockJobs
         f.txtRangeName.Text = "Oak Shaker"
         s.Picking(Sub() f.btLUPriceGroup.PerformClick())
         Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, s.Saying(Sub() f.btAddRange.PerformClick()))
-        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
 
     ' Routes New adds a route stage (description, code, cost) to the default machine group and lists it.
@@ -859,7 +847,7 @@ Public Class StockJobs
         Dim v = f.GvRoutes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
         Assert.Equal({"HB1", "1.5"}, {CStr(v.GetRowCellValue(row, "Code")), Convert.ToString(v.GetRowCellValue(row, "Cost"))})
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
@@ -886,9 +874,9 @@ Public Class StockJobs
         ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
         ' reads, ends the run with the program's "Problem with update", as it would on Windows)
         Assert.StartsWith("Problem with update", said.Last())
-        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "K-3")
+        Dim r = s.Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "K-3")
         Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
-        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id))
+        Assert.Equal("25", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id))
         IO.File.Delete(file)
     End Sub
 
@@ -906,24 +894,24 @@ Public Class StockJobs
         BookIn("LEG4", "BINLEG4", 2)
         Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
         Dim said = s.Saying(Sub() f.Button1.PerformClick())
-        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
+        Dim order = s.Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
         Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
-        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", id)))
-        Assert.Equal(RangeId("Chrome"), Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", id))
-        Assert.True(CBool(Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
+        Assert.Equal(18, CInt(s.Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", id)))
+        Assert.Equal(RangeId("Chrome"), s.Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", id))
+        Assert.True(CBool(s.Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
         Assert.Equal("Complete", f.lbMRP.Text)
     End Sub
 
     ' A default machine group, as Machine Management writes it, unless the session has one already.
     Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
-        If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
-            Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
+        If s.Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
+            s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
         End If
     End Sub
 
     ' The default machine group the route screens take: the first of the default ones by name, last first.
     Private Function DefaultGroupId() As String
-        Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
+        Return s.Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
     End Function
 End Class
 

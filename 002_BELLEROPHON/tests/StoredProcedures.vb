@@ -11,22 +11,14 @@ Public Class StoredProcedures
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     ' A cabinet (CAB-1) of two made-in sides (SIDE-1, 500 x 400, cut from a 2000 x 1000 board BOARD-OAK
     ' in colour 910120, which costs 30 or 50 by range) and one bought-in hinge (HINGE-1, 4 or 6 by
     ' range). The four items are added on Stock Records (the made-in ones ticked so) and the cabinet's
     ' bill of materials keyed on its BOM tab, so that each part keeps the line of itself that a new
     ' item gets and the cabinet's own line gives way to its parts. Gives the cabinet's stock id.
     Private Function Cabinet() As Integer
-        Dim id = Function(code As String) CInt(Sql("SELECT sSTOCKID AS ID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Fields("ID").Value)
-        If CInt(Sql("SELECT COUNT(*) AS N FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB-1").Fields("N").Value) > 0 Then Return id("CAB-1")
+        Dim id = Function(code As String) CInt(s.Sql("SELECT sSTOCKID AS ID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Fields("ID").Value)
+        If CInt(s.Sql("SELECT COUNT(*) AS N FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB-1").Fields("N").Value) > 0 Then Return id("CAB-1")
         Dim f = Session.Find(Of frmStockRecords)(s.OpenBehindGate("Stock & M.R.P", "Stock Records"))
         Reveal(f.btEdit)
         s.Boxes.Run(Sub() f.btEdit.PerformClick())
@@ -50,13 +42,13 @@ Public Class StoredProcedures
             s.Boxes.Run(Sub() f.btAddSubFromCode.PerformClick())
         Next
         Assert.Equal("CAB-1", f.lProductCode.Text)
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, id("SIDE-1"), 500, 400, 18, 910110)
-        Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, id("BOARD-OAK"), 2000, 1000, 18, 910110)
-        Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, id("BOARD-OAK"))
+        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910150, id("SIDE-1"), 500, 400, 18, 910110)
+        s.Sql("INSERT INTO s3STOCKSTRUCTURE (SYSID, sSTOCKID, sX, sY, sZ, sMATERIALTYPE) VALUES (?, ?, ?, ?, ?, ?)", 910151, id("BOARD-OAK"), 2000, 1000, 18, 910110)
+        s.Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 910160, 910120, 910110, id("BOARD-OAK"))
         For Each c In {({910170, id("BOARD-OAK"), 30}), ({910171, id("BOARD-OAK"), 50}), ({910172, id("HINGE-1"), 4}), ({910173, id("HINGE-1"), 6})}
-            Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
+            s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sCOSTPRICE) VALUES (?, ?, ?, ?)", c(0), c(1), c(0), c(2))
         Next
-        Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, id("CAB-1"))
+        s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, id("CAB-1"))
         Return id("CAB-1")
     End Function
 
@@ -74,10 +66,10 @@ Public Class StoredProcedures
     ' loads that take back by its name and date (EXEC s3RETURNSTOCKTAKE1 ?, ?).
     <Fact>
     Public Sub StockTakeListsPublishesAndLoadsATake()
-        Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 910001, "MAIN", 1, "A", "2")
-        Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
-        Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
-        Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
+        s.Sql("INSERT INTO s3STOCKLOCATIONS (SYSID, BASE, ROW, RACK, BAY) VALUES (?, ?, ?, ?, ?)", 910001, "MAIN", 1, "A", "2")
+        s.Sql("INSERT INTO s3COLOURS (SYSID, cNAME) VALUES (?, ?)", 910002, "Oak")
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sSHORTDESC, sMADEIN) VALUES (?, ?, ?, ?, ?)", 910003, 910003, "DOOR-1", "Oak door", "True")
+        s.Sql("INSERT INTO s3STOCKLOCLEVEL (SYSID, sSTOCKID, sCOLOURID, sLOCATIONID, sNOATLOCATION) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 910002, 910001, 5)
         Dim f = Session.Find(Of frmStockTake)(s.OpenBehindGate("Stock & M.R.P", "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         f.tbName.Text = "Year end"
@@ -97,7 +89,7 @@ Public Class StoredProcedures
         s.Boxes.Run(Sub() f.bPublish.PerformClick())
         Assert.Equal("Successfully published stock take", s.Boxes.Said.Last())
         Dim takeId = CInt(listed.Rows(0)(14))
-        Assert.Equal("Year end", CStr(Sql("SELECT sTAKENAME FROM s3STOCKTAKE WHERE SYSID = ?", takeId).Fields("sTAKENAME").Value))
+        Assert.Equal("Year end", CStr(s.Sql("SELECT sTAKENAME FROM s3STOCKTAKE WHERE SYSID = ?", takeId).Fields("sTAKENAME").Value))
 
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
@@ -114,16 +106,16 @@ Public Class StoredProcedures
         Assert.Equal(910002, CInt(row.Cells(10).Value))   ' colour
         Assert.Equal("M", CStr(row.Cells(11).Value))
         Assert.Equal(910003, CInt(row.Cells(12).Value))   ' stock item
-        Assert.Equal(CInt(Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
+        Assert.Equal(CInt(s.Sql("SELECT SYSID FROM s3STOCKTAKEDETAIL WHERE sTAKEID = ?", takeId).Fields("SYSID").Value), CInt(row.Cells(13).Value))
     End Sub
 
     ' Goods In lists the lines of the orders a delivery note brings in (EXEC s3GETGRN ? on an ADODB command).
     <Fact>
     Public Sub GoodsInListsTheDeliveryNotesOrderLines()
-        Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME) VALUES (?, ?, ?)", 920001, 5001, 1)
-        Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3POMAIN (SYSID, pPONO, pSUPPNAME) VALUES (?, ?, ?)", 920001, 5001, 1)
+        s.Sql("INSERT INTO s3POLINE (SYSID, pPONO, pCODE, pDESC, pQTY, pQTYREC, pEJOBNO, pLASTUPDBY, pLASTUPDDATE) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
             920002, 5001, "HG-35", "Soft close hinge", 10, 4, "7001", s.Main.UserId, Today.ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
+        s.Sql("INSERT INTO s3DISPATCHNOTEPOS (SYSID, DISPNOTEID, POID) VALUES (?, ?, ?)", 920003, 920004, 920001)
         Dim f = Session.Find(Of frmGoodsIn)(s.OpenBehindGate("Goods In", "Delivery Notes"))
         f.tbGRNID.Text = "920004"
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
@@ -143,7 +135,7 @@ Public Class StoredProcedures
         Dim f As New frmStockRecords With {.myDad = s.Main, .myMum = s.Main}
         Dim cost = Function(type As String) As Double
                        s.Boxes.Run(Sub() f.getCosting2(CStr(cabinet), type))
-                       Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
+                       Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE SYSID = ?", 910130)
                        Assert.Equal(type, CStr(r.Fields("sCOSTTYPE").Value))
                        Return CDbl(r.Fields("sCOST").Value)
                    End Function

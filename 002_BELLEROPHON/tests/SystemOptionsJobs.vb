@@ -10,16 +10,8 @@ Public Class SystemOptionsJobs
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     Private Function Count(ByVal text As String, ParamArray values() As Object) As Integer
-        Return CInt(Sql(text, values).Fields(0).Value)
+        Return CInt(s.Sql(text, values).Fields(0).Value)
     End Function
 
     ' Opens System Options afresh from the application menu (its screens fill their lists when
@@ -59,7 +51,7 @@ Public Class SystemOptionsJobs
         Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
         Assert.Equal("Retail", CStr(f.GridViewDiv.GetRowCellValue(0, "Division")))
         Assert.Equal("End User", CStr(f.GridViewCusts.GetRowCellValue(0, "Customer Type")))
-        Assert.Equal("RT", CStr(Sql("SELECT DIVISIONCODE FROM s3CUSTOMERTYPES WHERE CODE = ?", "EU").Fields(0).Value))
+        Assert.Equal("RT", CStr(s.Sql("SELECT DIVISIONCODE FROM s3CUSTOMERTYPES WHERE CODE = ?", "EU").Fields(0).Value))
         Dim n = s.Boxes.Said.Count
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "R2"
@@ -100,7 +92,7 @@ Public Class SystemOptionsJobs
         Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
                       "Error Adding Login Details to Server. Check Login Details don't already exist in Database.",
                       "The New User details have been Saved."}, s.Boxes.Said.Skip(n))
-        Assert.Equal("1", CStr(Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
+        Assert.Equal("1", CStr(s.Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
         ' The trial's licence is for one user: with two enabled now, a further user is refused.
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
@@ -188,7 +180,7 @@ Public Class SystemOptionsJobs
         Next
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together.",
                       "The Outlet No already exists. Please check and re-enter."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT o.NAME, o.CREDITLIMIT, a.ADDRESS1 FROM s3SALESOUTLETS o JOIN s3SALESOUTLETSADDRESSES a ON a.CUSTOMERID = o.SYSID WHERE o.CUSTOMERNO = ?", 7)
+        Dim rs = s.Sql("SELECT o.NAME, o.CREDITLIMIT, a.ADDRESS1 FROM s3SALESOUTLETS o JOIN s3SALESOUTLETSADDRESSES a ON a.CUSTOMERID = o.SYSID WHERE o.CUSTOMERNO = ?", 7)
         Assert.Equal({"High Street", "500", "1 High Street"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("High Street", CStr(f.GridViewOutlets.GetRowCellValue(0, "Outlet Name")))
     End Sub
@@ -209,7 +201,7 @@ Public Class SystemOptionsJobs
         f.TextEdit4.Text = "0999"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal("0999", CStr(Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
+        Assert.Equal("0999", CStr(s.Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
 
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
@@ -221,7 +213,7 @@ Public Class SystemOptionsJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsPDAUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.True(CBool(Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.True(CBool(s.Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
     End Sub
 
@@ -235,8 +227,8 @@ Public Class SystemOptionsJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsWebUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.True(CBool(Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
-        Assert.Equal("True", CStr(Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.True(CBool(s.Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
+        Assert.Equal("True", CStr(s.Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
     End Sub
 
     ' Purchase Management (which this edition hides) gives a staff member, found by name, a credit
@@ -347,7 +339,7 @@ Public Class SystemOptionsJobs
             s.Boxes.Run(Sub() Click(f.btnAddGroup))
         Next
         Assert.Equal({"The Division Retail is already setup within the system, please use the update button."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT g.GROUPID, t.DESCRIPTION FROM AGREPORTDIVISIONGROUPINGS g JOIN s3STAFFDIVISIONS d ON d.SYSID = g.IDIVISIONID JOIN s3CUSTOMERTYPES t ON CAST(t.SYSID AS varchar(20)) = g.GROUPFILTER WHERE d.DIVISION = ?", "Retail")
+        Dim rs = s.Sql("SELECT g.GROUPID, t.DESCRIPTION FROM AGREPORTDIVISIONGROUPINGS g JOIN s3STAFFDIVISIONS d ON d.SYSID = g.IDIVISIONID JOIN s3CUSTOMERTYPES t ON CAST(t.SYSID AS varchar(20)) = g.GROUPFILTER WHERE d.DIVISION = ?", "Retail")
         Assert.Equal({"Customer Type", "End User"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
@@ -416,14 +408,14 @@ Public Class SystemOptionsJobs
         f.txtCurrName.Text = "Euro" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.15"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Empty(s.Boxes.Said.Skip(n))
-        Assert.Equal(1.15, CDbl(Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
+        Assert.Equal(1.15, CDbl(s.Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
         Assert.Equal(2, f.GridViewCurr.RowCount)
         f.txtCurrName.Text = "Euro Again" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.2"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
         Assert.Equal({"A Currency with the Abbreviation you are trying to add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         f.txtVATCode.Text = "L" : f.txtVATValue.Text = "5" : f.txtVATDesc.Text = "Low Rate"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewVAT))
-        Assert.Equal(5.0, CDbl(Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
+        Assert.Equal(5.0, CDbl(s.Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
         Assert.Equal(3, f.GridViewVAT.RowCount)
     End Sub
 
@@ -460,7 +452,7 @@ Public Class SystemOptionsJobs
         SaveShortcut()
         Assert.Empty(s.Boxes.Said.Skip(n))
         Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Single(Function(t) t.Text = "My Shortcuts"))
-        Dim rs = Sql("SELECT SCNAME, FORMID, FORMNAME, SCICON FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId)
+        Dim rs = s.Sql("SELECT SCNAME, FORMID, FORMNAME, SCICON FROM S3SHORTCUTS WHERE USERID = ?", s.Main.UserId)
         Assert.Equal({"Customise", "My Customisation", "frmCustom", CStr(f.ImageListBoxControl1.Items.Count - 1)}, Enumerable.Range(0, 4).Select(Function(i) CStr(rs.Fields(i).Value)))
         Assert.Equal("Customise", f.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().Single().Text)
     End Sub
@@ -493,7 +485,7 @@ Public Class SystemOptionsJobs
         f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "C30")
         f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
         Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Click(f.btnSaveNew)))
-        Assert.Equal("30 days", CStr(Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
+        Assert.Equal("30 days", CStr(s.Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
     End Sub
 
     ' Help Me's HelpDesk request, for a department whose request asks for a room, a printer and the
@@ -528,8 +520,8 @@ Public Class SystemOptionsJobs
         said.AddRange(s.Saying(Sub() Click(f.btnSendRequest)))
         ' (with no mail server set up, the confirmation e-mail is not sent)
         Assert.Equal({"Send this Request?", "Error sending Email.", "Request logged"}, said)
-        Dim job = Sql("SELECT iJOBNO, iJOBINFOID FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Out of toner%")
-        Dim info = Sql("SELECT s.sDESC, i.sTEXT FROM agHELPDESKJOBINFO i JOIN agHELPDESKSUB s ON s.SYSHELPDESKSUB = i.iTYPEID WHERE i.iJOBINFOID = ? ORDER BY s.sDESC", CStr(job.Fields("iJOBINFOID").Value))
+        Dim job = s.Sql("SELECT iJOBNO, iJOBINFOID FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Out of toner%")
+        Dim info = s.Sql("SELECT s.sDESC, i.sTEXT FROM agHELPDESKJOBINFO i JOIN agHELPDESKSUB s ON s.SYSHELPDESKSUB = i.iTYPEID WHERE i.iJOBINFOID = ? ORDER BY s.sDESC", CStr(job.Fields("iJOBINFOID").Value))
         Dim entered As New List(Of String)
         Do While Not info.EOF
             entered.Add(CStr(info.Fields(0).Value) & "=" & If(TypeOf info.Fields(1).Value Is DBNull, "", CStr(info.Fields(1).Value)))
@@ -554,7 +546,7 @@ Public Class SystemOptionsJobs
     ' Interaction when another user did.
     <Fact>
     Public Sub StatusBarMessageOpensTheScreenOfItsSender()
-        Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?), (?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3USERMESSAGES (SYSID, USERSENTID, SENTTO, MESSAGE, mDate, mTime, bREAD) VALUES (?, ?, ?, ?, ?, ?, ?), (?, ?, ?, ?, ?, ?, ?)",
             910001, 2, s.Main.UserId, "Backup finished", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:30:00", "False",
             910002, s.Main.UserId, s.Main.UserId, "Lunch?", Today.ToString("MM/dd/yyyy"), "01/01/1900 09:31:00", "False")
         s.Boxes.Run(Sub() s.Main.GetType().GetMethod("mTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.Main, {Nothing, EventArgs.Empty}))
@@ -576,7 +568,7 @@ Public Class SystemOptionsJobs
     <Fact>
     Public Sub ShortcutsShowOpenAndHide()
         SaveShortcut()
-        Dim shown = Function() CBool(Sql("SELECT SHOWSHORTCUTS FROM S3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields(0).Value)
+        Dim shown = Function() CBool(s.Sql("SELECT SHOWSHORTCUTS FROM S3USERCUSTOM WHERE USERID = ?", s.Main.UserId).Fields(0).Value)
         s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
         s.Boxes.Run(Sub() s.Main.showShortcuts.PerformClick())
         Assert.True(shown())
@@ -605,14 +597,6 @@ Public Class SystemOptionsCrmJobs
     Public Sub New(ByVal s As CrmSession)
         Me.s = s
     End Sub
-
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
 
     Private Function SysMenu() As mySysMenu
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
@@ -652,14 +636,14 @@ Public Class SystemOptionsCrmJobs
         Next
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
         Assert.Equal({"Save the New Table Information?", "Some information was not saved as it already exists within the Table. Please check."}, s.Boxes.Said.Skip(n))
-        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
-        Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
+        Assert.Equal(1, CInt(s.Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
+        Assert.Equal(1, CInt(s.Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
         Assert.Equal(2, f.GridViewTableDetails.RowCount)
     End Sub
 
     ' A job role for the tasks, entered on Staff/Users' Job Roles page (Add Role; once).
     Private Sub EnterJobRole()
-        If CInt(Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) > 0 Then Return
+        If CInt(s.Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) > 0 Then Return
         Dim m = SysMenu()
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
         Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
@@ -699,7 +683,7 @@ Public Class SystemOptionsCrmJobs
         f.txtTaskName.Text = "Send brochure"
         s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
-        Dim rs = Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
+        Dim rs = s.Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
         Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
