@@ -14,46 +14,46 @@ Public Class CrmJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        Dim m = SysMenu()
-        Dim types = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        Dim m = s.SysMenu()
+        Dim types = s.Screen(Of frmCustTypes)(m, m.bbiDivisions)
         types.txtDivName.Text = "Retail" : types.txtDivCode.Text = "RT"
-        s.Boxes.Run(Sub() Click(types.btnAddNewDiv))
+        s.Boxes.Run(Sub() Session.Click(types.btnAddNewDiv))
         For Each t In {({"End User", "EU"}), ({"Trade", "TR"})}
             types.txtCustName.Text = t(0) : types.txtCustCode.Text = t(1) : types.cboxCustDivision.SelectedItem = "Retail"
-            s.Boxes.Run(Sub() Click(types.btnAddNewCust))
+            s.Boxes.Run(Sub() Session.Click(types.btnAddNewCust))
         Next
-        Dim outlets = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        Dim outlets = s.Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
         outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "SHOP" : outlets.txtOutletName.Text = "Shop" : outlets.txtCredLimit.Text = "500"
         outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "End User" : outlets.cboxDivision.Text = "Retail"
         outlets.txtAdd1.Text = "1 Market St" : outlets.txtTelNo.Text = "0123"
-        s.Boxes.Run(Sub() Click(outlets.btnAddNew))
-        Dim lookups = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        s.Boxes.Run(Sub() Session.Click(outlets.btnAddNew))
+        Dim lookups = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
         For Each row In {({"Credit Codes", "cCODE", "30D", "cTERMS", "30 days"}), ({"Manager Codes", "mSTAFFCODE", "AB", Nothing, Nothing})}
             lookups.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lookups.GridViewTables.RowCount).Single(Function(i) CStr(lookups.GridViewTables.GetRowCellValue(i, "Table")) = row(0))
-            s.Boxes.Run(Sub() Click(lookups.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(lookups.btnAddNew))
             lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
             If row(3) IsNot Nothing Then lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(3), row(4))
-            s.Boxes.Run(Sub() Click(lookups.btnSaveNew))
+            s.Boxes.Run(Sub() Session.Click(lookups.btnSaveNew))
         Next
-        Dim staff = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        Dim staff = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
         s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
         Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
         roles.txtCustRole.Text = "Account Manager"
         roles.comboStaff.SelectedItem = "System Administrator"
         roles.comboEscStaff.SelectedItem = "System Administrator"
         roles.comboType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() Click(roles.bttnAddRole))
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
         s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
         Dim task = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
         task.lsbTaskType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() Click(task.lsbTaskType))
+        s.Boxes.Run(Sub() Session.Click(task.lsbTaskType))
         task.lsbRoles.SelectedItem = "Account Manager"
         task.txtTaskName.Text = "Call back"
         task.txtTimeConstraint.Text = "3"
         task.txtTaskDesc.Text = "Ring the customer"
         task.ComboBoxEdit1.SelectedItem = "1 Day"
         task.txtStartDelay.Text = "0"
-        s.Boxes.Run(Sub() Click(task.SimpleButton3))
+        s.Boxes.Run(Sub() Session.Click(task.SimpleButton3))
         Dim maint As New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = m, .TopLevel = False, .Dock = DockStyle.Fill, .Visible = True}
         Dim page As New DevExpress.XtraTab.XtraTabPage With {.Text = m.bbiSalesOrdMaint.Caption}
         page.Controls.Add(maint)
@@ -62,27 +62,8 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() maint.FormStart())
         Dim level = maint.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(l) l.lblType.Text = "Type")
         level.txtName.Text = "Kitchens"
-        s.Boxes.Run(Sub() Click(level.btnAdd))
+        s.Boxes.Run(Sub() Session.Click(level.btnAdd))
         page.Dispose()
-    End Sub
-
-    ' Opens System Options afresh from the application menu.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
-    ' Clicks a System Options button and returns the screen of type T it opened.
-    Private Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
-        s.Boxes.Run(Sub() item.PerformClick())
-        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
-    End Function
-
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' Opens a combo's list as a user does (some lists are filled then).

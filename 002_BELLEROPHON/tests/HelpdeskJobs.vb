@@ -21,15 +21,6 @@ Public Class HelpdeskJobs
         Return page
     End Function
 
-    ' Opens System Options afresh from the application menu and returns the menu.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub
@@ -189,7 +180,7 @@ Public Class HelpdeskJobs
         IO.Directory.CreateDirectory(folder)
         Dim report = IO.Path.Combine(folder, "Jobs by type.rpt")
         IO.File.WriteAllText(report, "Jobs by type")
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
         Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
         Assert.Empty(WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
@@ -268,20 +259,20 @@ Public Class HelpdeskJobs
     ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance). Gives its number.
     Private Function NewCustomer(ByVal name As String, ByVal address As String) As Integer
         If CInt(s.Sql("SELECT COUNT(*) FROM s3SALESOUTLETS").Fields(0).Value) = 0 Then
-            Dim m = SysMenu()
+            Dim m = s.SysMenu()
             s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
             Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
             outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "DESK" : outlets.txtOutletName.Text = "Service Desk" : outlets.txtCredLimit.Text = "500"
             outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
             outlets.txtAdd1.Text = "1 Market St" : outlets.txtTelNo.Text = "0123"
-            s.Boxes.Run(Sub() Click(outlets.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(outlets.btnAddNew))
             s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
             Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
             For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
                 lookups.GridViewTables.FocusedRowHandle = RowOf(lookups.GridViewTables, "Table", row(0))
-                s.Boxes.Run(Sub() Click(lookups.btnAddNew))
+                s.Boxes.Run(Sub() Session.Click(lookups.btnAddNew))
                 lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
-                s.Boxes.Run(Sub() Click(lookups.btnSaveNew))
+                s.Boxes.Run(Sub() Session.Click(lookups.btnSaveNew))
             Next
         End If
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Customers").ToList()
@@ -307,10 +298,6 @@ Public Class HelpdeskJobs
         Return Enumerable.Range(0, jobs.gridviewJobs.RowCount).Where(Function(i) CStr(jobs.gridviewJobs.GetRowCellValue(i, "Job Desc")) = desc).DefaultIfEmpty(-1).First()
     End Function
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ' Bob Brown, a second user of the department, entered as a user enters him (once): a division and a
     ' customer type (System Options > Divisions/Customer Types), Bob on Staff/Users (Save New) with a
     ' user of his own (Create User, Save User), then added to the department on the Help Desk's
@@ -318,29 +305,29 @@ Public Class HelpdeskJobs
     Private Function SecondUser() As Integer
         Dim bob = Function() s.Sql("SELECT h.iSTAFFSYSID FROM agHELPDESKUSERS h JOIN s3STAFF st ON st.SYSID = h.iSTAFFSYSID WHERE st.SURNAME = ?", "Brown")
         If Not bob().EOF Then Return CInt(bob().Fields(0).Value)
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
         Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
         types.txtDivName.Text = "Service"
         types.txtDivCode.Text = "SV"
-        s.Boxes.Run(Sub() Click(types.btnAddNewDiv))
+        s.Boxes.Run(Sub() Session.Click(types.btnAddNewDiv))
         types.txtCustName.Text = "Contract"
         types.txtCustCode.Text = "CT"
         types.cboxCustDivision.SelectedItem = "Service"
-        s.Boxes.Run(Sub() Click(types.btnAddNewCust))
+        s.Boxes.Run(Sub() Session.Click(types.btnAddNewCust))
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
         Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
-        s.Boxes.Run(Sub() Click(staff.btnClear))
+        s.Boxes.Run(Sub() Session.Click(staff.btnClear))
         staff.txtForename.Text = "Bob"
         staff.txtSurname.Text = "Brown"
         staff.cboxDivision.SelectedItem = "Service"
         staff.cboxDept.SelectedItem = "Administration"
-        s.Boxes.Run(Sub() Click(staff.btnSaveNewStaff))
+        s.Boxes.Run(Sub() Session.Click(staff.btnSaveNewStaff))
         s.Boxes.Run(Sub() staff.bbiCreateUser.PerformClick())
         staff.txtPassword.Text = "bob"
         staff.cboxAccess.SelectedItem = "1"
         staff.cboxCustType.SelectedItem = "Contract"
-        s.Boxes.Run(Sub() Click(staff.btnSaveUser))
+        s.Boxes.Run(Sub() Session.Click(staff.btnSaveUser))
         Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
         Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
@@ -419,7 +406,7 @@ Public Class HelpdeskJobs
         Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
         s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tabpageDeptMaint)
         maint.gvDeptUsers.SetRowCellValue(RowOf(maint.gvDeptUsers, "Name", "System Administrator"), "Change Est Date", True)
-        s.Boxes.Run(Sub() Click(maint.btnSaveUserChanges))
+        s.Boxes.Run(Sub() Session.Click(maint.btnSaveUserChanges))
     End Sub
 
     ' Help Desk logs a staff job as HelpDeskLogsANewJob does (New, the boxes, Add), due in days;

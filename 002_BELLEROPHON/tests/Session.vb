@@ -66,6 +66,28 @@ Public MustInherit Class Session
         Return Boxes.Said.Skip(n).ToList()
     End Function
 
+    ' Opens System Options afresh from the application menu (its screens fill their lists when
+    ' opened) and returns the menu.
+    Public Function SysMenu() As mySysMenu
+        For Each p In Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
+            p.Dispose()
+        Next
+        Boxes.Run(Sub() Main.bbiSystemOptions.PerformClick())
+        Return Find(Of mySysMenu)(Main.xtcMain.SelectedTabPage)
+    End Function
+
+    ' Clicks a System Options button and returns the screen of type T it opened.
+    Public Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
+        Boxes.Run(Sub() item.PerformClick())
+        Return Find(Of T)(m.xtcSystem.SelectedTabPage)
+    End Function
+
+    ' Clicks a control as its Click does (also one the edition hides; Windows Forms' PerformClick
+    ' skips a control that is hidden, or when another control's validation holds the focus).
+    Public Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ' Runs a statement on the session's connection, its values given as parameters (?).
     Public Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
         Dim cmd As New ADODB.Command With {.ActiveConnection = Main.myConnection, .CommandText = text}

@@ -96,7 +96,7 @@ Public Class StockJobs
             ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
             ' item of each list, Save New), with what its lists need entered on System Options: a sales
             ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
-            Dim m = SysMenu()
+            Dim m = s.SysMenu()
             If s.Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
                 s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
                 Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
@@ -175,15 +175,6 @@ Public Class StockJobs
         s.Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
         s.Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
         Return no
-    End Function
-
-    ' System Options, opened afresh from its button.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
 
     ' The id of a range, by its name.
@@ -780,7 +771,7 @@ Public Class StockJobs
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
         ' a division and a customer type of it, entered in System Options > Divisions/Customer Types
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
         Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
         types.txtDivName.Text = "Trade"

@@ -14,48 +14,32 @@ Public Class SystemOptionsJobs
         Return CInt(s.Sql(text, values).Fields(0).Value)
     End Function
 
-    ' Opens System Options afresh from the application menu (its screens fill their lists when
-    ' opened) and returns the menu.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
-    ' Clicks a System Options button and returns the screen of type T it opened.
-    Private Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
-        s.Boxes.Run(Sub() item.PerformClick())
-        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
-    End Function
-
     ' Divisions/Customer Types: a division, then a customer type of that division, as the user
     ' enters them (once: later calls find them).
     Private Sub EnterDivisionAndCustomerType(ByVal m As mySysMenu)
         If Count("SELECT COUNT(*) FROM s3CUSTOMERTYPES WHERE DESCRIPTION = ?", "End User") > 0 Then Return
-        Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        Dim f = s.Screen(Of frmCustTypes)(m, m.bbiDivisions)
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "RT"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewDiv))
         f.txtCustName.Text = "End User"
         f.txtCustCode.Text = "EU"
         f.cboxCustDivision.SelectedItem = "Retail"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCust))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewCust))
     End Sub
 
     <Fact>
     Public Sub DivisionsAndCustomerTypesAddsThemAndRefusesADuplicate()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         EnterDivisionAndCustomerType(m)
-        Dim f = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        Dim f = s.Screen(Of frmCustTypes)(m, m.bbiDivisions)
         Assert.Equal("Retail", CStr(f.GridViewDiv.GetRowCellValue(0, "Division")))
         Assert.Equal("End User", CStr(f.GridViewCusts.GetRowCellValue(0, "Customer Type")))
         Assert.Equal("RT", CStr(s.Sql("SELECT DIVISIONCODE FROM s3CUSTOMERTYPES WHERE CODE = ?", "EU").Fields(0).Value))
         Dim n = s.Boxes.Said.Count
         f.txtDivName.Text = "Retail"
         f.txtDivCode.Text = "R2"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewDiv))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewDiv))
         Assert.Equal({"The Division Name you are trying to Add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3STAFFDIVISIONS WHERE DIVISION = ?", "Retail"))
     End Sub
@@ -65,28 +49,28 @@ Public Class SystemOptionsJobs
     ' back, to a main window that is enabled and can be closed.
     <Fact>
     Public Sub StaffAndUsersAddsAStaffMemberAndAUserWhoCanLogIn()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         EnterDivisionAndCustomerType(m)
         For Each p In m.xtcSystem.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Staff and Users").ToList()
             p.Dispose()
         Next
         ' (The list opens on its first row; when that is the first user, who has no customer type, the
         ' program's own cast of it fails: "Error Populating Users List.")
-        Dim f = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        Dim f = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnClear))
+        s.Boxes.Run(Sub() Session.Click(f.btnClear))
         f.txtForename.Text = "Jane"
         f.txtSurname.Text = "Doe"
         f.cboxDivision.SelectedItem = "Retail"
         f.cboxDept.SelectedItem = "Administration"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNewStaff))
+        s.Boxes.Run(Sub() Session.Click(f.btnSaveNewStaff))
         Assert.Equal("Jane", CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Forename")))
         s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
         Assert.Equal("jdoe", f.txtUserName.Text)
         f.txtPassword.Text = "secret"
         f.cboxAccess.SelectedItem = "1"
         f.cboxCustType.SelectedItem = "End User"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
+        s.Boxes.Run(Sub() Session.Click(f.btnSaveUser))
         ' (The server login the program then adds is SQL Server's CREATE LOGIN, which the stand-in
         ' does not give: its users all come in through Integrated Security.)
         Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
@@ -95,14 +79,14 @@ Public Class SystemOptionsJobs
         Assert.Equal("1", CStr(s.Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
         ' The trial's licence is for one user: with two enabled now, a further user is refused.
         n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveUser))
+        s.Boxes.Run(Sub() Session.Click(f.btnSaveUser))
         Assert.Equal({"You have reached the Maximum amount of Users you can setup under your current License agreement."}, s.Boxes.Said.Skip(n))
 
         Dim admin = s.Main.UserId
         SwitchUser("jdoe", "secret")
         Assert.Equal("Jane Doe", s.Main.lbluser.Text)
         n = s.Boxes.Said.Count
-        Assert.Null(SysMenu())
+        Assert.Null(s.SysMenu())
         Assert.Equal({"Contact your SuperUser or Line Manager."}, s.Boxes.Said.Skip(n))
         Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "System Options")
         SwitchUser("ADMIN", "admin")
@@ -134,7 +118,7 @@ Public Class SystemOptionsJobs
                                t.Stop()
                                d.tUser.Text = user
                                d.tPass.Text = password
-                               SystemOptionsJobs.Click(d.btnSwitch)
+                               Session.Click(d.btnSwitch)
                                If d.Visible Then d.Close()
                            End Sub
         t.Start()
@@ -146,19 +130,19 @@ Public Class SystemOptionsJobs
     ' user to it.
     <Fact>
     Public Sub SystemAlertsAddsAnAlertAndAssignsAUser()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmSystemAlerts)(m, m.bbiSysAlerts)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmSystemAlerts)(m, m.bbiSysAlerts)
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.txtAlertCode.Text = "BK"
             f.txtAlertDesc.Text = "Backup finished"
-            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
+            s.Boxes.Run(Sub() Session.Click(f.btnSaveNew))
         Next
         Dim alert = f.lviewSysAlerts.Items.Cast(Of ListViewItem)().Single()
         Assert.Equal("Backup finished", alert.SubItems(2).Text)
         alert.Selected = True
         f.lviewSystemUsers.Items.Cast(Of ListViewItem)().Single(Function(u) u.SubItems(1).Text = "System Administrator").Selected = True
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAssignUser))
+        s.Boxes.Run(Sub() Session.Click(f.btnAssignUser))
         Assert.Equal({"Save this System Alert?", "The System Alert has been Saved.", "This Code already Exists. Please Enter another one.",
                       "Assign this User to the Alert?", "The User was Assigned to the Alert."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERALERTS a JOIN s3SYSTEMALERTS t ON t.SYSID = a.sALERTTYPE WHERE a.sUSERID = ? AND t.sALERTCODE = ?", s.Main.UserId, "BK"))
@@ -168,15 +152,15 @@ Public Class SystemOptionsJobs
     ' Sales Outlets adds an outlet of a division and customer type; an outlet number in use is refused.
     <Fact>
     Public Sub SalesOutletsAddsAnOutlet()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         EnterDivisionAndCustomerType(m)
-        Dim f = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        Dim f = s.Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
         Dim n = s.Boxes.Said.Count
         For Each name In {"High Street", "Market Square"}
             f.txtOutletNo.Text = "7" : f.txtAccNo.Text = name.Substring(0, 4) : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
             f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
             f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
-            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
         Next
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together.",
                       "The Outlet No already exists. Please check and re-enter."}, s.Boxes.Said.Skip(n))
@@ -188,18 +172,18 @@ Public Class SystemOptionsJobs
     ' Company Information adds the company's details, then shows them again for update.
     <Fact>
     Public Sub CompanyInformationAddsAndUpdatesTheDetails()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmCompanyInfo)(m, m.bbiInvLookup)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmCompanyInfo)(m, m.bbiInvLookup)
         Assert.Equal("Add Company", f.SimpleButton1.Text)
         f.TextEdit1.Text = "Acme Ltd" : f.MemoEdit1.Text = "1 High St" : f.TextEdit2.Text = "AB1 2CD" : f.TextEdit3.Text = "GB123"
         f.TextEdit4.Text = "0123" : f.TextEdit5.Text = "0124" : f.TextEdit6.Text = "info@acme.test" : f.TextEdit7.Text = "acme.test" : f.TextEdit8.Text = "4567"
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton1))
         Assert.Equal("Update Info", f.SimpleButton1.Text)
         Assert.Equal({"Acme Ltd", "1 High St", "AB1 2CD", "GB123", "0123", "0124", "info@acme.test", "acme.test", "4567"},
                      {f.TextEdit1, f.MemoEdit1, f.TextEdit2, f.TextEdit3, f.TextEdit4, f.TextEdit5, f.TextEdit6, f.TextEdit7, f.TextEdit8}.Select(Function(t) t.Text))
         f.TextEdit4.Text = "0999"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton1))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton1))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("0999", CStr(s.Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
@@ -207,11 +191,11 @@ Public Class SystemOptionsJobs
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmPDASetup)(m, m.bbiPDASetup)
         f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsPDAUser))
+        s.Boxes.Run(Sub() Session.Click(f.btnSetAsPDAUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.True(CBool(s.Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
@@ -221,11 +205,11 @@ Public Class SystemOptionsJobs
     ' settings of their own.
     <Fact>
     Public Sub LiveUserSetupMakesAUserALiveUser()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmWebOrdSetup)(m, m.bbiWebSetup)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmWebOrdSetup)(m, m.bbiWebSetup)
         f.gvUser.FocusedRowHandle = Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSetAsWebUser))
+        s.Boxes.Run(Sub() Session.Click(f.btnSetAsWebUser))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.True(CBool(s.Sql("SELECT WEBUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal("True", CStr(s.Sql("SELECT bVIEWPRICE FROM agWEBUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId).Fields(0).Value))
@@ -235,14 +219,14 @@ Public Class SystemOptionsJobs
     ' limit and an annual allowance; the same staff member is not added twice.
     <Fact>
     Public Sub PurchaseManagementGivesAStaffMemberACreditLimit()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmPOManage)(m, m.bbiPurchManage)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmPOManage)(m, m.bbiPurchManage)
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.txtName.Text = "System Adm"
             PickInLookup("Name", "System Administrator", Sub() f.GetType().GetMethod("txtName_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.txtName, New KeyEventArgs(Keys.Enter)}))
             f.txtCreditLimit.Text = "1000" : f.txtAnnualAllow.Text = "5000"
-            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
         Next
         Assert.Equal({"Are you sure you want to Add these New Details?",
                       "The staff member you are trying to add has already been added to the list. Please check."}, s.Boxes.Said.Skip(n))
@@ -259,7 +243,7 @@ Public Class SystemOptionsJobs
                                If d Is Nothing Then Return
                                t.Stop()
                                d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, column)) = value)
-                               SystemOptionsJobs.Click(d.btnOK)
+                               Session.Click(d.btnOK)
                            End Sub
         t.Start()
         s.Boxes.Run(stepToRun)
@@ -270,8 +254,8 @@ Public Class SystemOptionsJobs
     ' refused.
     <Fact>
     Public Sub ReportStoreCreatesAReportGroup()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmReportStore1)(m, m.bbiRepStore)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmReportStore1)(m, m.bbiRepStore)
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.btnCreateGroup.Text = "Sales reports"
@@ -286,19 +270,19 @@ Public Class SystemOptionsJobs
     ' user name from their name. (Its Access Level list has no levels to pick: the screen fills none.)
     <Fact>
     Public Sub UsersSuggestsAUserNameForAStaffMember()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         EnterDivisionAndCustomerType(m)
         ' (a staff member saved on Staff/Users, Save New: no user yet)
-        Dim staff = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(staff.btnClear))
+        Dim staff = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() Session.Click(staff.btnClear))
         staff.txtForename.Text = "Sam"
         staff.txtSurname.Text = "Brown"
         staff.cboxDivision.SelectedItem = "Retail"
         staff.cboxDept.SelectedItem = "Administration"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(staff.btnSaveNewStaff))
-        Dim f = Screen(Of frmUserNew)(m, m.bbiUsers)
+        s.Boxes.Run(Sub() Session.Click(staff.btnSaveNewStaff))
+        Dim f = s.Screen(Of frmUserNew)(m, m.bbiUsers)
         f.lviewStaff.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "Brown").Selected = True
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnNew))
+        s.Boxes.Run(Sub() Session.Click(f.btnNew))
         Assert.Equal("New User Details for Sam Brown", f.lblUser.Text)
         Assert.Equal("sbrown", f.txtUsername.Text)
         Assert.Equal(0, f.cboxAccess.Items.Count)
@@ -307,19 +291,19 @@ Public Class SystemOptionsJobs
     ' User/Group Security's Group Admin adds a security group (not twice) and puts a user in it.
     <Fact>
     Public Sub UserGroupSecurityAddsAGroupWithAUser()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmUserSecurity)(m, m.bbiUserGroupSec)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmUserSecurity)(m, m.bbiUserGroupSec)
         s.Boxes.Run(Sub() f.bbiGroupAdmin.PerformClick())
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.txtNewGroup.Text = "Sales"
-            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewGroup))
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNewGroup))
         Next
         Assert.Equal({"The Group you are trying to Add already Exists. Please try again."}, s.Boxes.Said.Skip(n))
         f.GridViewGroups.FocusedRowHandle = 0
         Assert.Equal("Sales", CStr(f.GridViewGroups.GetRowCellValue(0, "Group Name")))
         f.cbAddUserToGroup.SelectedItem = "ADMIN"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddUserToGroup))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddUserToGroup))
         Assert.Equal("System Administrator", CStr(f.GridViewUsersInGroup.GetRowCellValue(0, "Name")))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agUSERSECINGROUPS g JOIN agUSERSECGROUPS n ON n.SYSUSERSECGROUPS = g.SYSUSERSECGROUPS WHERE g.iUSERID = ? AND n.sGROUP = ?", s.Main.UserId, "Sales"))
     End Sub
@@ -328,15 +312,15 @@ Public Class SystemOptionsJobs
     ' division again is refused.
     <Fact>
     Public Sub ReportAdminGroupsADivisionByCustomerType()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         EnterDivisionAndCustomerType(m)
-        Dim f = Screen(Of frmIntakeAnalysisAdmin)(m, m.bbiReportAdmin)
+        Dim f = s.Screen(Of frmIntakeAnalysisAdmin)(m, m.bbiReportAdmin)
         Dim n = s.Boxes.Said.Count
         For Each i In {1, 2}
             f.cbDivision.SelectedItem = "Retail"
             f.cbGrouping.SelectedItem = "Customer Type"
             f.lbCustTypes.SetItemChecked(0, True)
-            s.Boxes.Run(Sub() Click(f.btnAddGroup))
+            s.Boxes.Run(Sub() Session.Click(f.btnAddGroup))
         Next
         Assert.Equal({"The Division Retail is already setup within the system, please use the update button."}, s.Boxes.Said.Skip(n))
         Dim rs = s.Sql("SELECT g.GROUPID, t.DESCRIPTION FROM AGREPORTDIVISIONGROUPINGS g JOIN s3STAFFDIVISIONS d ON d.SYSID = g.IDIVISIONID JOIN s3CUSTOMERTYPES t ON CAST(t.SYSID AS varchar(20)) = g.GROUPFILTER WHERE d.DIVISION = ?", "Retail")
@@ -347,8 +331,8 @@ Public Class SystemOptionsJobs
     ' query fills the grid.
     <Fact>
     Public Sub SqlScriptToolRunsTheTypedScript()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmSQLTool)(m, m.bbiSQLTool)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmSQLTool)(m, m.bbiSQLTool)
         Dim n = s.Boxes.Said.Count
         f.meSQL.Text = "UPDATE s3STAFFDEPARTMENTS SET DeptEnabled = 1 WHERE DEPARTMENT = 'Administration'"
         s.Boxes.Run(Sub() f.bbiRunSQL.PerformClick())
@@ -365,12 +349,12 @@ Public Class SystemOptionsJobs
     <Fact>
     Public Sub SystemKeysActivationIsRefused()
         StartActivationService()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmSystemModules)(m, m.bbiSysModules)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmSystemModules)(m, m.bbiSysModules)
         f.txtCompNameKey.Text = "ACME-1234"
         f.txtSysVerKey.Text = "ABCD-EFGH-IJKL"
         Dim n = s.Boxes.Said.Count
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnActivate))
+        s.Boxes.Run(Sub() Session.Click(f.btnActivate))
         Assert.Equal({"Are you sure you want to activate the product at this time?",
                       "The key provided doesn't appear to be legal. Please contact support."}, s.Boxes.Said.Skip(n))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM s3GBDBVARS WHERE iROW = 301"))
@@ -402,27 +386,21 @@ Public Class SystemOptionsJobs
     ' that gate) are added; a currency whose abbreviation is in use is refused.
     <Fact>
     Public Sub CurrencyMaintAddsACurrencyAndATaxRate()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmCurrency)(m, m.bbiCurr)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmCurrency)(m, m.bbiCurr)
         Dim n = s.Boxes.Said.Count
         f.txtCurrName.Text = "Euro" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.15"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewCurr))
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal(1.15, CDbl(s.Sql("SELECT rEXCHRATE FROM agCURRENCIES WHERE sABBR = ?", "EUR").Fields(0).Value))
         Assert.Equal(2, f.GridViewCurr.RowCount)
         f.txtCurrName.Text = "Euro Again" : f.txtCurrAbr.Text = "EUR" : f.txtCurrSym.Text = "E" : f.txtExcRate.Text = "1.2"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewCurr))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewCurr))
         Assert.Equal({"A Currency with the Abbreviation you are trying to add already exists. Please check and try again."}, s.Boxes.Said.Skip(n))
         f.txtVATCode.Text = "L" : f.txtVATValue.Text = "5" : f.txtVATDesc.Text = "Low Rate"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNewVAT))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewVAT))
         Assert.Equal(5.0, CDbl(s.Sql("SELECT eVALUE FROM s3EXTERNAL WHERE eCODE = ?", "L").Fields(0).Value))
         Assert.Equal(3, f.GridViewVAT.RowCount)
-    End Sub
-
-    ' Clicks a control as its Click does (also one the edition hides; Windows Forms' PerformClick
-    ' skips a control that is hidden, or when another control's validation holds the focus).
-    Friend Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' My Shortcuts (the desktop menu's): New Shortcut offers the screens open in tabs and the icons,
@@ -436,13 +414,13 @@ Public Class SystemOptionsJobs
         Next
         s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
         Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
-        s.Boxes.Run(Sub() Click(f.newShortcutBtn))
+        s.Boxes.Run(Sub() Session.Click(f.newShortcutBtn))
         f.ListBoxControl1.SelectedItem = "My Customisation"
         f.ImageListBoxControl1.SelectedIndex = f.ImageListBoxControl1.Items.Count - 1
-        s.Boxes.Run(Sub() Click(f.previewShortcutBtn))
+        s.Boxes.Run(Sub() Session.Click(f.previewShortcutBtn))
         Assert.Equal("My Customisation", f.shortcutNameTxtBox.Text)
         f.shortcutNameTxtBox.Text = "Customise"
-        s.Boxes.Run(Sub() Click(f.saveShortcutBtn))
+        s.Boxes.Run(Sub() Session.Click(f.saveShortcutBtn))
     End Sub
 
     ' My Shortcuts saves a shortcut to an open screen with the icon picked (the last of its list).
@@ -477,14 +455,14 @@ Public Class SystemOptionsJobs
     ' code.
     <Fact>
     Public Sub LookupMaintenanceAddsACreditCode()
-        Dim m = SysMenu()
-        Dim f = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
         Assert.Equal({"Country Codes", "Credit Codes", "Manager Codes"}, Enumerable.Range(0, f.GridViewTables.RowCount).Select(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table"))))
         f.GridViewTables.FocusedRowHandle = 1
-        s.Boxes.Run(Sub() Click(f.btnAddNew))
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
         f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "C30")
         f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
-        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Click(f.btnSaveNew)))
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Session.Click(f.btnSaveNew)))
         Assert.Equal("30 days", CStr(s.Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
     End Sub
 
@@ -503,7 +481,7 @@ Public Class SystemOptionsJobs
         For Each field In {({"Room", "Text", ""}), ({"Printer", "Single Selection", "Laser"}), ({"Software", "Multiple Selection", "Word"})}
             admin.txtNewType.Text = field(0)
             admin.listFormat.SelectedItem = field(1)
-            said.AddRange(s.Saying(Sub() Click(admin.bttnAddNewType)))
+            said.AddRange(s.Saying(Sub() Session.Click(admin.bttnAddNewType)))
             If field(2) = "" Then Continue For
             admin.gridviewTypes.FocusedRowHandle = Enumerable.Range(0, admin.gridviewTypes.RowCount).Single(Function(i) CStr(admin.gridviewTypes.GetRowCellValue(i, "sDESC")) = field(0))
             admin.bttnEditAddSub.Text = field(2)
@@ -517,7 +495,7 @@ Public Class SystemOptionsJobs
         DirectCast(inputs(1), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = "Laser"
         DirectCast(inputs(2), DevExpress.XtraEditors.CheckedListBoxControl).SetItemChecked(0, True)
         f.txtNotes.Text = "Out of toner"
-        said.AddRange(s.Saying(Sub() Click(f.btnSendRequest)))
+        said.AddRange(s.Saying(Sub() Session.Click(f.btnSendRequest)))
         ' (with no mail server set up, the confirmation e-mail is not sent)
         Assert.Equal({"Send this Request?", "Error sending Email.", "Request logged"}, said)
         Dim job = s.Sql("SELECT iJOBNO, iJOBINFOID FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Out of toner%")
@@ -578,7 +556,7 @@ Public Class SystemOptionsJobs
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My Customisation").ToList()
             p.Dispose()
         Next
-        s.Boxes.Run(Sub() Click(tile))
+        s.Boxes.Run(Sub() Session.Click(tile))
         Assert.Equal("My Customisation", s.Main.xtcMain.SelectedTabPage.Text)
         Assert.IsType(Of frmCustom)(s.Main.xtcMain.SelectedTabPage.Controls(0))
         s.Main.xtcMain.SelectedTabPage = s.Main.xtpWelcome
@@ -598,19 +576,11 @@ Public Class SystemOptionsCrmJobs
         Me.s = s
     End Sub
 
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
     ' Users In Screens lists the users logged in and, for the one picked, the screens they have open
     ' (the Help Desk edition logs no screens, so this runs in the CRM one).
     <Fact>
     Public Sub UsersInScreensListsTheUsersScreens()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiCurr.PerformClick())
         s.Boxes.Run(Sub() m.bbiUserInScreens.PerformClick())
         Dim f = Session.Find(Of frmUserInScreens)(m.xtcSystem.SelectedTabPage)
@@ -624,17 +594,17 @@ Public Class SystemOptionsCrmJobs
     ' already there is not saved again.
     <Fact>
     Public Sub LookupMaintenanceAddsACountryCode()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
         Dim f = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
         f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
         Dim n = s.Boxes.Said.Count
         For Each code In {"IE", "UK"}
-            s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code)
             f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cHOMECODE", False)
         Next
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.btnSaveNew))
+        s.Boxes.Run(Sub() Session.Click(f.btnSaveNew))
         Assert.Equal({"Save the New Table Information?", "Some information was not saved as it already exists within the Table. Please check."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, CInt(s.Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "IE").Fields(0).Value))
         Assert.Equal(1, CInt(s.Sql("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "UK").Fields(0).Value))
@@ -644,7 +614,7 @@ Public Class SystemOptionsCrmJobs
     ' A job role for the tasks, entered on Staff/Users' Job Roles page (Add Role; once).
     Private Sub EnterJobRole()
         If CInt(s.Sql("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Sales Lead").Fields(0).Value) > 0 Then Return
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
         Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
         s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
@@ -653,24 +623,24 @@ Public Class SystemOptionsCrmJobs
         roles.comboStaff.SelectedItem = "System Administrator"
         roles.comboEscStaff.SelectedItem = "System Administrator"
         roles.comboType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(roles.bttnAddRole))
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
     End Sub
 
     ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
     Private Function AddTask(ByVal name As String) As frmNewTask
         EnterJobRole()
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
         Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
         f.lsbTaskType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.lsbTaskType))
+        s.Boxes.Run(Sub() Session.Click(f.lsbTaskType))
         f.lsbRoles.SelectedItem = "Sales Lead"
         f.txtTimeConstraint.Text = "5"
         f.txtTaskDesc.Text = "Post the brochure"
         f.ComboBoxEdit1.SelectedItem = "1 Day"
         f.txtStartDelay.Text = "0"
         f.txtTaskName.Text = name
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton3))
         Return f
     End Function
 
@@ -681,7 +651,7 @@ Public Class SystemOptionsCrmJobs
         Dim f = AddTask("")
         Assert.Equal({"You haven't entered a name for the task"}, s.Boxes.Said.Skip(n))
         f.txtTaskName.Text = "Send brochure"
-        s.Boxes.Run(Sub() SystemOptionsJobs.Click(f.SimpleButton3))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton3))
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = s.Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
         Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
@@ -691,7 +661,7 @@ Public Class SystemOptionsCrmJobs
     <Fact>
     Public Sub TaskFlowChartShowsTheTasks()
         AddTask("Follow up")
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiCRMTaskFlowChart.PerformClick())
         Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
         Assert.Same(f.XtraTabPage2, f.XtraTabControl1.SelectedTabPage)
