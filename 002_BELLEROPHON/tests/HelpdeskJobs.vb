@@ -135,36 +135,6 @@ Public Class HelpdeskJobs
         Assert.True(rs.EOF)
     End Sub
 
-    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
-    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
-                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Open")
-                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
-                                   ok.PerformClick()
-                                   name.Text = file
-                                   ok.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
-
-    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then found.Add(DirectCast(c, T))
-            found.AddRange(All(Of T)(c))
-        Next
-        Return found
-    End Function
-
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
@@ -183,7 +153,7 @@ Public Class HelpdeskJobs
         Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
         Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
-        Assert.Empty(WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
+        Assert.Empty(s.WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
         IO.Directory.Delete(folder, True)
         Dim id = CInt(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Jobs by type"), "ID"))
         Assert.Equal("Jobs by type", Text.Encoding.ASCII.GetString(DirectCast(s.Sql("SELECT rREPORT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields(0).Value, Byte())))

@@ -76,7 +76,7 @@ Public Class ManufacturingJobs
             s.Boxes.Run(Sub() m.BtnAmendMac.PerformClick())
             focus()
             For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}, New With {.Button = m.BtnAddPart, .Code = "3"}}
-                WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                s.WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
                                                 Sub(d)
                                                     d.cboxType.SelectedValue = type.Code
                                                     d.BtnAdd.PerformClick()
@@ -424,7 +424,7 @@ Public Class ManufacturingJobs
     ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
     ' machine of a group.
     Private Sub AddInPopUp(ByVal button As DevExpress.XtraEditors.SimpleButton, ByVal name As String, ByVal group As String)
-        WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
+        s.WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
                                             Sub(d)
                                                 d.TxtGroup.Text = name
                                                 If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
@@ -485,25 +485,6 @@ Public Class ManufacturingJobs
         Return s.Main.xtcMain.SelectedTabPage
     End Function
 
-    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
-    Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
-        Dim done = False
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing OrElse done Then Return
-                                   done = True
-                                   work(f)
-                               End Sub
-        timer.Start()
-        Try
-            s.Boxes.Run(stepToRun)
-        Finally
-            timer.Stop()
-        End Try
-        Assert.True(done, GetType(T).Name & " did not show")
-    End Sub
-
     ' A user's click on a grid's tick box, in the row and column given.
     Private Sub TickCell(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal row As Integer, ByVal column As String)
         Dim table = grid.Controls.OfType(Of DataGridView)().Single()
@@ -535,7 +516,7 @@ Public Class ManufacturingJobs
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
         Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
-        WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
+        s.WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
                                         Sub(d)
                                             d.cboxType.SelectedValue = "1"
                                             d.BtnAdd.PerformClick()

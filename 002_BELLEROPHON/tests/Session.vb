@@ -88,6 +88,55 @@ Public MustInherit Class Session
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
+    Public Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
+                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
+                                   ok.PerformClick()
+                                   name.Text = file
+                                   ok.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(All(Of T)(c))
+        Next
+        Return found
+    End Function
+
+    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
+    Public Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
+        Dim done = False
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If f Is Nothing OrElse done Then Return
+                                   done = True
+                                   work(f)
+                               End Sub
+        timer.Start()
+        Try
+            Boxes.Run(stepToRun)
+        Finally
+            timer.Stop()
+        End Try
+        Assert.True(done, GetType(T).Name & " did not show")
+    End Sub
+
     ' Runs a statement on the session's connection, its values given as parameters (?).
     Public Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
         Dim cmd As New ADODB.Command With {.ActiveConnection = Main.myConnection, .CommandText = text}

@@ -12,25 +12,6 @@ Public Class SharedFaults
         Me.s = s
     End Sub
 
-    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
-    Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
-        Dim done = False
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing OrElse done Then Return
-                                   done = True
-                                   work(f)
-                               End Sub
-        timer.Start()
-        Try
-            s.Boxes.Run(stepToRun)
-        Finally
-            timer.Stop()
-        End Try
-        Assert.True(done, GetType(T).Name & " did not show")
-    End Sub
-
     ' A screen that throws from a user's click shows the program's error box, which the tests answer
     ' and keep: My CRM Alerts, clicked behind the gate in the Help Desk edition, whose database holds
     ' no CRM tables.
@@ -121,7 +102,7 @@ Public Class SharedFaults
         ' the machine groups, added in Machine Management's pop-up
         Dim m = Session.Find(Of frmMachineManagement)(s.OpenBehindGate("Manufacturing", "Machine Management"))
         For Each group In {"Saws", "Edgers"}
-            WithDialog(Of frmMachineGroupPopUp)(Sub() m.BtnAddGroup.PerformClick(),
+            s.WithDialog(Of frmMachineGroupPopUp)(Sub() m.BtnAddGroup.PerformClick(),
                                                 Sub(d)
                                                     d.TxtGroup.Text = group
                                                     d.BtnAddGroup.PerformClick()

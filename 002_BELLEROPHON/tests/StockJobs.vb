@@ -263,36 +263,6 @@ Public Class StockJobs
         Return found
     End Function
 
-    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
-    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
-                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
-                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
-                                   ok.PerformClick()
-                                   name.Text = file
-                                   ok.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
-
-    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then found.Add(DirectCast(c, T))
-            found.AddRange(All(Of T)(c))
-        Next
-        Return found
-    End Function
-
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
@@ -597,7 +567,7 @@ Public Class StockJobs
         f.cboxKit.Checked = False
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.Delete(file)
-        Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
+        Dim said = s.WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
         Dim lines = IO.File.ReadAllLines(file)
         Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
@@ -632,7 +602,7 @@ Public Class StockJobs
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
         Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
         Assert.Equal({"You haven't selected a Stock File to Import."}, s.Saying(Sub() f.btnAddProds.PerformClick()))
-        WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        s.WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
         Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
         Dim said = s.Saying(Sub() f.btnAddProds.PerformClick())
         Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
@@ -853,7 +823,7 @@ Public Class StockJobs
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {"0," & supplierId & ",Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
         Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
-        WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        s.WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
         Assert.Equal(file, f.tbFileName.Text)
         s.Boxes.Run(Sub() f.Button1.PerformClick())
         Assert.Equal("K-3", CStr(f.dgvImp.Rows(0).Cells("SUPPCODE").Value))
