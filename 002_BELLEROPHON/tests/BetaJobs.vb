@@ -257,46 +257,7 @@ Public Class BetaJobs
             level.txtName.Text = l(1)
             Assert.Empty(Click(level.btnAdd))
         Next
-        EnterRoute("North", Today.AddDays(30))
-    End Sub
-
-    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
-    ' Routes > Add Route names it with two way points (a new route is for every order type); Route
-    ' Schedules schedules it weekly on that day's weekday for that one week; Add Van adds a van;
-    ' Assign Vans puts the van on the scheduled route. The post codes' grid references come with the
-    ' post office's list: no screen enters them.
-    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
-        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES ('AB1 2CD', '400000', '800000', 'Town'), ('AB2 3EF', '401000', '801000', 'Town')")
-        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
-        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
-        r.txtRouteName.Text = name : r.txtRouteDesc.Text = name : r.cbEnabled.Checked = True
-        For Each p In {"AB1 2CD", "AB2 3EF"}
-            r.txtWayCode.Text = p
-            r.txtWayPointDist.Text = "10"
-            Assert.Empty(Click(r.btnAddPoint))
-        Next
-        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved."}, Click(r.btnSaveRoute))
-        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
-        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
-        sched.rbWeekly.Checked = True
-        sched.dtpStartDate.Value = day
-        sched.dtpEndDate.Value = day.AddDays(6)
-        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
-        Assert.Equal({"Save this Route Schedule?", "The Route Schedule has been Saved."}, Click(sched.btnSaveSched))
-        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
-        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
-        v.txtVanName.Text = "Van 1" : v.cboxVanSize.SelectedIndex = 0 : v.txtVanDistance.Text = "100" : v.txtVanCapacity.Text = "10"
-        Assert.Equal({"Save the Van Details?", "The Van details have been Saved."}, Click(v.btnSaveVan))
-        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
-        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
-        a.dtpTo.Value = day
-        Click(a.btnRefreshVans)
-        Click(a.btnRefreshSchedRoutes)
-        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "Van 1").Selected = True)
-        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
-        Assert.Equal({"Assign Van 'Van 1' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."}, Click(a.btnAssignVan))
+        s.EnterRoute("North", Today.AddDays(30))
     End Sub
 
     ' Dispatch Types (Dispatch): two types, each linked to a product found by its code; a third with a

@@ -75,7 +75,7 @@ Public Class FinanceJobs
     Private Shared routeDay As Date
     Private Function SharedRoute() As Date
         If routeDay = Nothing Then
-            EnterRoute("Granite", Today.AddDays(28))
+            s.EnterRoute("Granite", Today.AddDays(28))
             routeDay = Today.AddDays(28)
         End If
         Return routeDay
@@ -822,64 +822,6 @@ Public Class FinanceJobs
         End Try
     End Function
 
-    ' Manage Routes > Add Route: a route named, with the way points AB1 2CD and AB2 3EF (a new route
-    ' is for every order type), saved. The post codes' grid references come with the post code
-    ' list: no screen enters them.
-    Private Sub KeyRoute(ByVal name As String)
-        If CInt(s.Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
-            s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
-            s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
-        End If
-        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
-        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
-        r.txtRouteName.Text = name
-        r.txtRouteDesc.Text = "Aberdeen"
-        r.cbEnabled.Checked = True
-        For Each p In {"AB1 2CD", "AB2 3EF"}
-            r.txtWayCode.Text = p
-            r.txtWayPointDist.Text = "10"
-            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
-        Next
-        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
-    End Sub
-
-    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: the route
-    ' (KeyRoute); Route Schedules schedules it weekly on that day's weekday for that one week; Add
-    ' Van adds a van of 100 units (of a van size the program ships); Assign Vans puts the van on the
-    ' scheduled route.
-    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
-        Dim n = s.Boxes.Said.Count
-        KeyRoute(name)
-        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
-        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
-        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
-        sched.rbWeekly.Checked = True
-        sched.dtpStartDate.Value = day
-        sched.dtpEndDate.Value = day.AddDays(6)
-        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
-        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
-        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
-        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
-        v.txtVanName.Text = name & " van"
-        v.cboxVanSize.SelectedIndex = 0
-        v.txtVanDistance.Text = "100"
-        v.txtVanCapacity.Text = "100"
-        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
-        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
-        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
-        a.dtpTo.Value = day
-        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
-        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
-        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
-        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
-        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
-        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
-                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
-                     s.Boxes.Said.Skip(n))
-    End Sub
-
     ' Sales Orders > New Order keys an order for the customer added in Customers (as above); it is
     ' listed as an enquiry. With a route keyed for its post code four weeks ahead, the order status
     ' "..." (Live Order) makes it live on the delivery date picked from that route's, and books it on
@@ -970,7 +912,7 @@ Public Class FinanceJobs
     ' no day ticked the program says so.
     <Fact>
     Public Sub RouteSchedulesSchedulesARouteWeekly()
-        KeyRoute("South")
+        s.KeyRoute("South")
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
         s.Boxes.Run(Sub() f.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)

@@ -50,7 +50,7 @@ Public Class ManufacturingJobs
         Bom("TU500", "SH500", 3)
         deliveryDay = Today.AddDays(28)
         EnterSelling()
-        EnterRoute("Granite", deliveryDay)
+        s.EnterRoute("Granite", deliveryDay)
         For Each o In {({"LEG-1", "NORMAL", "BU600", "2"}), ({"LEG-2", "SERVICE", "BU600", "2"}), ({"LEG-3", "NORMAL", "BU600", "2"}), ({"LEG-4", "NORMAL", "TU500", "1"})}
             orders(o(0)) = KeyLiveOrder(o(0), o(1), o(2), o(3))
         Next
@@ -373,53 +373,6 @@ Public Class ManufacturingJobs
         Assert.Equal("Live Order", f.txtOrdStatus.Text)
         Return CInt(f.lblORDERNO.Text.Substring(2))
     End Function
-
-    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
-    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF; Route Schedules schedules
-    ' it weekly on that day's weekday for that one week; Add Van adds a van of 100 units; Assign Vans
-    ' puts the van on the scheduled route.
-    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
-        Dim n = s.Boxes.Said.Count
-        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
-        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
-        r.txtRouteName.Text = name
-        r.txtRouteDesc.Text = "Aberdeen"
-        r.cbEnabled.Checked = True
-        For Each p In {"AB1 2CD", "AB2 3EF"}
-            r.txtWayCode.Text = p
-            r.txtWayPointDist.Text = "10"
-            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
-        Next
-        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
-        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
-        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
-        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
-        sched.rbWeekly.Checked = True
-        sched.dtpStartDate.Value = day
-        sched.dtpEndDate.Value = day.AddDays(6)
-        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
-        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
-        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
-        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
-        v.txtVanName.Text = name & " van"
-        v.cboxVanSize.SelectedIndex = 0
-        v.txtVanDistance.Text = "100"
-        v.txtVanCapacity.Text = "100"
-        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
-        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
-        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
-        a.dtpTo.Value = day
-        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
-        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
-        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
-        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
-        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
-        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
-                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
-                     s.Boxes.Said.Skip(n))
-    End Sub
 
     ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
     ' machine of a group.
