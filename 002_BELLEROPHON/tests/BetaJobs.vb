@@ -37,27 +37,10 @@ Public MustInherit Class BetaScreens
         Return Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
     End Function
 
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Protected Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is XtraTabPage AndAlso TypeOf p.Parent Is XtraTabControl Then DirectCast(p.Parent, XtraTabControl).SelectedTabPage = DirectCast(p, XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
-
-    ' Clicks a button as a user does, once it is in view.
-    Protected Function Click(ByVal b As Button) As List(Of String)
-        Reveal(b)
-        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return s.Saying(Sub() b.PerformClick())
-    End Function
-
     ' Clicks the button of a button editor.
     Protected Sub Press(ByVal edit As DevExpress.XtraEditors.ButtonEdit)
         Dim b = edit.Controls.OfType(Of Button)().First()
-        Reveal(b)
+        Session.Reveal(b)
         Assert.True(b.Visible AndAlso b.Enabled, edit.Name & "'s button is not to be clicked")
         b.PerformClick()
     End Sub
@@ -87,10 +70,10 @@ Public MustInherit Class BetaScreens
     ' division and department, Save New Staff (Yes), then Can Sell ticked on the saved row.
     Protected Sub EnterSeller(ByVal forename As String, ByVal surname As String)
         Dim f = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
-        Click(f.btnClear)
+        s.Clicking(f.btnClear)
         f.txtForename.Text = forename : f.txtSurname.Text = surname
         f.cboxDivision.SelectedItem = "System" : f.cboxDept.SelectedItem = "Administration"
-        Assert.Equal({"Are you sure you want to save the new staff member?"}, Click(f.btnSaveNewStaff))
+        Assert.Equal({"Are you sure you want to save the new staff member?"}, s.Clicking(f.btnSaveNewStaff))
         Assert.Equal(surname, CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Surname")))
         Assert.Empty(s.Saying(Sub() f.clboxOpts.Items(3).CheckState = CheckState.Checked))
     End Sub
@@ -105,28 +88,8 @@ Public MustInherit Class BetaScreens
 
     ' A click on a control that has no PerformClick, as its Click handler sees it.
     Protected Function ClickOn(ByVal c As Control) As List(Of String)
-        Reveal(c)
+        Session.Reveal(c)
         Return s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty}))
-    End Function
-
-    ' Runs a step that opens the program's list picker, and ticks and selects its row of the text given.
-    Protected Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                       item.Checked = item.Text = text
-                                   Next
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
     End Function
 
     ' A published stock item in an available range at a list price, as a user keys it: Ranges adds
@@ -141,19 +104,19 @@ Public MustInherit Class BetaScreens
             s.Picking(Sub() r.btLUPriceGroup.PerformClick())
             s.Picking(Sub() r.btLUCatType.PerformClick())
             r.cbAvail.Checked = True
-            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, Click(r.btAddRange))
+            Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Clicking(r.btAddRange))
         End If
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh("Stock & M.R.P", "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = code
-        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(code, f.lProductCode.Text)
         Assert.Empty(ClickOn(f.cPub))
-        If type IsNot Nothing Then Assert.Empty(PickingRow(type, Sub() ClickOn(f.lStockType)))
-        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
-        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
+        If type IsNot Nothing Then Assert.Empty(s.PickingRow(type, Sub() ClickOn(f.lStockType)))
+        If colour IsNot Nothing Then Assert.Empty(s.PickingRow(colour, Sub() s.Clicking(f.btAddColourSelection)))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow(range, Sub() s.Clicking(f.btAddRange)))
         f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True
         Assert.Empty(ClickOn(f.lLpInR))
         f.EditBox.Text = CStr(price)
@@ -204,31 +167,31 @@ Public Class BetaJobs
         Dim lu = SysScreen(Of frmLUMaint)(Function(m) m.bbiLUMaint)
         For Each t In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
             lu.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lu.GridViewTables.RowCount).Single(Function(i) CStr(lu.GridViewTables.GetRowCellValue(i, "Table")) = t(0))
-            Click(lu.btnAddNew)
+            s.Clicking(lu.btnAddNew)
             lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, t(1), t(2))
             If t(1) = "cCODE" Then lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
-            Assert.Equal({"Save the New Table Information?"}, Click(lu.btnSaveNew))
+            Assert.Equal({"Save the New Table Information?"}, s.Clicking(lu.btnSaveNew))
         Next
         Dim ct = SysScreen(Of frmCustTypes)(Function(m) m.bbiDivisions)
         ct.txtCustName.Text = "Trade" : ct.txtCustCode.Text = "TRADE" : ct.cboxCustDivision.SelectedItem = "System" : ct.chkboxAutoCalc.Checked = True
-        Assert.Empty(Click(ct.btnAddNewCust))
+        Assert.Empty(s.Clicking(ct.btnAddNewCust))
         Dim so = SysScreen(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
         so.txtOutletNo.Text = "1" : so.txtAccNo.Text = "SHOW1" : so.txtOutletName.Text = "Showroom" : so.txtCredLimit.Text = "0"
         so.cboxStatus.Text = "OK" : so.cboxType.Text = "Trade" : so.cboxDivision.Text = "System" : so.txtAdd1.Text = "1 Mill Lane" : so.txtTelNo.Text = "0123"
-        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, Click(so.btnAddNew))
+        Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Clicking(so.btnAddNew))
         EnterSeller("Sally", "Sales")
         Dim su = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
         Dim jr = Session.Find(Of frmStaffRole)(su.xtcStaffNew.TabPages(1))
-        Reveal(jr.comboStaff)
+        Session.Reveal(jr.comboStaff)
         jr.txtCustRole.Text = "Campaigner" : jr.comboStaff.SelectedIndex = 0 : jr.comboEscStaff.SelectedIndex = 0 : jr.comboType.SelectedItem = "Campaign"
-        Assert.Empty(Click(jr.bttnAddRole))
+        Assert.Empty(s.Clicking(jr.bttnAddRole))
         Dim ta = SysScreen(Of frmNewTask)(Function(m) m.bbiCRMTaskAdmin)
         For Each t In {({"Mail shot", "3", "Send the leaflet"}), ({"Follow-up call", "5", "Ring the customer"})}
             ta.lsbTaskType.SelectedItem = "Campaign"
             s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ta.lsbTaskType, {EventArgs.Empty}))
             ta.lsbRoles.SelectedItem = "Campaigner"
             ta.txtTaskName.Text = t(0) : ta.txtTimeConstraint.Text = t(1) : ta.txtTaskDesc.Text = t(2) : ta.ComboBoxEdit1.SelectedItem = "1 Day" : ta.txtStartDelay.Text = "0"
-            Assert.Empty(Click(ta.SimpleButton3))
+            Assert.Empty(s.Clicking(ta.SimpleButton3))
             Assert.Equal("The task '" & t(0).ToUpper() & "' has been added into the database.", ta.lblMessage.Text)
         Next
         For Each name In {"Alder Co", "Birch Co", "Rowan Homes"}
@@ -255,7 +218,7 @@ Public Class BetaJobs
         For Each l In {({"Type", "STANDARD"}), ({"Charge Type", "INVOICE"}), ({"Cross Charge", "NONE"}), ({"New/Additional", "NEW"}), ({"Full/Sundry", "FULL"})}
             Dim level = ml.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(x) x.lblType.Text = l(0))
             level.txtName.Text = l(1)
-            Assert.Empty(Click(level.btnAdd))
+            Assert.Empty(s.Clicking(level.btnAdd))
         Next
         s.EnterRoute("North", Today.AddDays(30))
     End Sub
@@ -274,13 +237,13 @@ Public Class BetaJobs
             f.txtProdCode.Text = "PARCEL"
             Key(f.txtProdCode, Keys.Enter)
             Assert.Equal("1 Found.", f.lblRecCount.Text)
-            Assert.Empty(Click(f.btnUseCode))
-            Assert.Empty(Click(f.btnAddNew))
+            Assert.Empty(s.Clicking(f.btnUseCode))
+            Assert.Empty(s.Clicking(f.btnAddNew))
         Next
         Assert.Equal({"Large", "Small"}, Enumerable.Range(0, f.GridViewDispTypes.RowCount).Select(Function(i) CStr(f.GridViewDispTypes.GetRowCellValue(i, "Name"))))
         Assert.Equal(parcel, s.Scalar("SELECT iSTOCKID FROM agDISPATCHTYPES WHERE sCODE = ?", "LP"))
         f.txtName.Text = "Medium"
-        Assert.Equal({"The code you are trying to add already exists. Please check and try again."}, Click(f.btnAddNew))
+        Assert.Equal({"The code you are trying to add already exists. Please check and try again."}, s.Clicking(f.btnAddNew))
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agDISPATCHTYPES"))
     End Sub
 
@@ -295,18 +258,18 @@ Public Class BetaJobs
         f.txtCode.Text = "SPRING" : f.txtDesc.Text = "Spring sale" : f.rgValueType.SelectedIndex = 1 : f.txtValue.Value = 10
         f.rgPromoType.SelectedIndex = 2
         f.deEnd.DateTime = Today.AddDays(30)
-        Assert.Empty(Click(f.btnAddNew))
+        Assert.Empty(s.Clicking(f.btnAddNew))
         s.Boxes.Run(Sub() f.btnClearDetails.PerformClick())
         f.txtCode.Text = "HINGE5" : f.txtDesc.Text = "Five off hinges" : f.rgValueType.SelectedIndex = 0 : f.txtValue.Value = 5
         f.rgPromoType.SelectedIndex = 1
         f.txtProdCode.Text = "HINGE"
         Assert.Empty(Key(f.txtProdCode, Keys.Enter))
-        Assert.Empty(Click(f.btnAddNew))
+        Assert.Empty(s.Clicking(f.btnAddNew))
         Assert.Equal({"HINGE5", "SPRING"}, Enumerable.Range(0, f.GridViewCodes.RowCount).Select(Function(i) CStr(f.GridViewCodes.GetRowCellValue(i, "Code"))))
         Assert.Equal(hinge, s.Scalar("SELECT p.iTYPE FROM agPROMOPRODS p JOIN agPROMOCODES c ON c.SYSPROMOCODES = p.SYSPROMOCODES WHERE c.sCODE = ?", "HINGE5"))
         s.Boxes.Run(Sub() f.btnClearDetails.PerformClick())
         f.txtCode.Text = "HALF" : f.txtDesc.Text = "Too much" : f.rgValueType.SelectedIndex = 1 : f.txtValue.Value = 150 : f.rgPromoType.SelectedIndex = 2
-        Assert.Equal({"When choosing a Value Type of Precentage the value cannot be more than 100."}, Click(f.btnAddNew))
+        Assert.Equal({"When choosing a Value Type of Precentage the value cannot be more than 100."}, s.Clicking(f.btnAddNew))
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agPROMOCODES"))
     End Sub
 
@@ -321,13 +284,13 @@ Public Class BetaJobs
         Assert.Equal({"Category", "Type", "Schedule Type", "Charge Type", "Cross Charge", "New/Additional", "Full/Sundry"}, levels.OrderBy(Function(l) l.Top).Select(Function(l) l.lblType.Text))
         Dim type = levels.Single(Function(l) l.lblType.Text = "Type"), cross = levels.Single(Function(l) l.lblType.Text = "Cross Charge")
         type.txtName.Text = "DISPLAY"
-        Assert.Empty(Click(type.btnAdd))
+        Assert.Empty(s.Clicking(type.btnAdd))
         cross.txtName.Text = "FREE"
-        Assert.Empty(Click(cross.btnAdd))
+        Assert.Empty(s.Clicking(cross.btnAdd))
         Assert.Contains("DISPLAY", Enumerable.Range(0, type.gvLevels.RowCount).Select(Function(i) CStr(type.gvLevels.GetRowCellValue(i, "lDESC"))))
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL5 WHERE lDESC = ?", "FREE"))
         type.txtName.Text = "DISPLAY"
-        Assert.Equal({"The new order level you are trying to add already exists. Please check and amend."}, Click(type.btnAdd))
+        Assert.Equal({"The new order level you are trying to add already exists. Please check and amend."}, s.Clicking(type.btnAdd))
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL2 WHERE lDESC = ?", "DISPLAY"))
     End Sub
 
@@ -346,13 +309,13 @@ Public Class BetaJobs
         For Each t In {({"Oak", "STANDARD"}), ({"Ash", "MULLION"})}
             s.Boxes.Run(Sub() f.btnClearTexture.PerformClick())
             f.txtTextName.Text = t(0)
-            Assert.Empty(Click(f.btnAddTexture))
+            Assert.Empty(s.Clicking(f.btnAddTexture))
             Assert.Equal("Update", f.btnAddTexture.Text)
             For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chLBMaterials.Items
                 item.CheckState = If(CStr(item.Value) = t(1), CheckState.Checked, CheckState.Unchecked)
             Next
             f.imgLB.SelectedIndex = Enumerable.Range(0, f.imgLB.Items.Count).Single(Function(i) CStr(f.imgLB.Items(i).Value) = t(0))
-            Assert.Empty(Click(f.btnLinkMatToText))
+            Assert.Empty(s.Clicking(f.btnLinkMatToText))
         Next
         Dim blank = s.Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Blank")
         Assert.StartsWith("89504e47", blank)
@@ -360,7 +323,7 @@ Public Class BetaJobs
         Assert.Equal({"STANDARD Oak", "MULLION Ash"}, Enumerable.Range(0, f.grdViewMatTextures.RowCount).Select(Function(i) f.grdViewMatTextures.GetRowCellValue(i, "Material") & " " & f.grdViewMatTextures.GetRowCellValue(i, "Texture Name")).OrderByDescending(Function(x) x.Split(" "c)(1)))
         s.Boxes.Run(Sub() f.btnClearTexture.PerformClick())
         f.txtTextName.Text = "Oak"
-        Assert.Equal({"There is already a texture with that name, please try another name."}, Click(f.btnAddTexture))
+        Assert.Equal({"There is already a texture with that name, please try another name."}, s.Clicking(f.btnAddTexture))
         Assert.Equal("3", s.Scalar("SELECT COUNT(*) FROM agTEXTURES"))
     End Sub
 
@@ -379,18 +342,18 @@ Public Class BetaJobs
         f.dtCampEnd.DateTime = Today.AddDays(30)
         f.lbCampTasks.SelectedItem = "Mail shot"
         f.lbCampCustTasks.SelectedItem = "Follow-up call"
-        Assert.Equal({"The start date of the campaign needs to be on or after today's date."}, Click(f.btnAddCampaign))
+        Assert.Equal({"The start date of the campaign needs to be on or after today's date."}, s.Clicking(f.btnAddCampaign))
         f.dtCampStart.DateTime = Today
-        Assert.Empty(Click(f.btnAddCampaign))
+        Assert.Empty(s.Clicking(f.btnAddCampaign))
         Assert.Equal("Spring", CStr(f.grdViewCampaigns.GetRowCellValue(f.grdViewCampaigns.FocusedRowHandle, "Title")))
         Assert.Equal("Not Started", f.txtCampStatus.Text)
         f.rgAddCustomers.SelectedIndex = 1
         f.txtCustSearch.Text = " Co"
-        Click(f.btnFindCusts)
+        s.Clicking(f.btnFindCusts)
         For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.lbCustSearchResults.Items
             If CStr(item.Value).EndsWith(" Co") Then item.CheckState = CheckState.Checked
         Next
-        Assert.Equal({"The campaign you've entered it due to start today, would you like to start it now?"}, Click(f.btnAddCustomers))
+        Assert.Equal({"The campaign you've entered it due to start today, would you like to start it now?"}, s.Clicking(f.btnAddCustomers))
         Assert.Equal("Started", f.txtCampStatus.Text)
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agCAMPAIGNCUSTS cc JOIN agTASKASSIGN t ON t.sysTaskAssign = cc.SYSTASKID JOIN agTASKADMIN a ON a.sysTaskAdmin = t.sysTaskAdmin WHERE a.sTaskName = ? AND t.sStatus = 'Open'", "Follow-up call"))
         s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbCampaignProg)
@@ -408,7 +371,7 @@ Public Class BetaJobs
         ' (a stock type for both items whose order lines are not split one a unit, as Stock Types adds it)
         Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types"))
         types.txtCode.Text = "50" : types.txtDesc.Text = "Doors" : types.chkboxSplit.Checked = False
-        Assert.Empty(Click(types.btnAddNew))
+        Assert.Empty(s.Clicking(types.btnAddNew))
         Dim door = StockItem("DOOR1", "Shaker", 20, "Doors", "Ivory")
         Dim drawer = StockItem("DRAWER1", "Shaker", 35, "Doors", "Ivory")
         ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
@@ -421,16 +384,16 @@ Public Class BetaJobs
         Dim m = SalesOrders()
         Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
         m.bSalesNew1 = True
-        Assert.Empty(Click(f.btnStartNew))
+        Assert.Empty(s.Clicking(f.btnStartNew))
         Assert.StartsWith("SO", f.lblORDERNO.Text)
         Dim ord = f.lblORDERNO.Text.Substring(2)
         Assert.Equal({"Cannot Convert this Order to 'LIVE' as there is No Customer Assigned."}, Picking("Status", "Live Order", Sub() Press(f.txtOrdStatus)))
         f.txtCustRefNo.Text = "Rowan"
         Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
         Assert.Equal("1 Found", f.lblCustsFound.Text)
-        Assert.Empty(Click(f.btnUseCustDetails))
+        Assert.Empty(s.Clicking(f.btnUseCustDetails))
         Assert.Equal("Rowan Homes", f.txtCustName.Text)
-        Assert.Empty(Click(f.btnCopyFromCust))
+        Assert.Empty(s.Clicking(f.btnCopyFromCust))
         Assert.Equal(s.Scalar("SELECT a.SYSID FROM s3CUSTOMERADDRESSES a JOIN s3CUSTOMER c ON c.SYSID = a.CUSTOMERID WHERE c.NAME = ? AND a.DELIVERY = 'Y'", "Rowan Homes"), s.Scalar("SELECT DELADDID FROM s3ORDERS WHERE SYSID = ?", ord))
         f.txtSalesPerson.Text = "Sally Sales"
         f.txtCustRef.Text = "Kitchen refit"
@@ -439,7 +402,7 @@ Public Class BetaJobs
         For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
             DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
         Next
-        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, Click(f.btnUpdateInfo))
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
         Assert.Equal(s.Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), s.Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
         f.txtFindSO.Text = ord
         Assert.Empty(Key(f.txtFindSO, Keys.Enter))
@@ -448,7 +411,7 @@ Public Class BetaJobs
             f.txtItem.Text = item(0)
             Assert.Empty(Key(f.txtItem, Keys.Enter))
             f.txtQty.Text = item(1)
-            Assert.Empty(Click(f.btnAddItem))
+            Assert.Empty(s.Clicking(f.btnAddItem))
         Next
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ?", ord))
         Assert.Equal("75", s.Scalar("SELECT NetValue FROM agORDERPRICE WHERE OrderNo = ?", ord))
@@ -479,10 +442,10 @@ Public Class BetaSecurityCodesJob
         Dim generate = Sub() s.Boxes.Run(Sub() Press(f.txtSecCode))
         Assert.Equal(0, f.gvStaff.RowCount)
         generate()
-        Assert.Equal({"There is no staff member selected."}, Click(f.btnAssignCode))
+        Assert.Equal({"There is no staff member selected."}, s.Clicking(f.btnAssignCode))
         EnterSeller("Sam", "Seller")
         EnterSeller("Tess", "Trader")
-        Click(f.btnRefresh)
+        s.Clicking(f.btnRefresh)
         Assert.Equal({"Sam Seller", "Tess Trader"}, Enumerable.Range(0, f.gvStaff.RowCount).Select(Function(i) CStr(f.gvStaff.GetRowCellValue(i, "Staff Member"))))
         Dim codes As New List(Of String)
         For i = 0 To 1
@@ -490,7 +453,7 @@ Public Class BetaSecurityCodesJob
             generate()
             Assert.Matches("^[A-Z]{6}$", f.txtSecCode.Text)
             codes.Add(f.txtSecCode.Text)
-            Assert.Empty(Click(f.btnAssignCode))
+            Assert.Empty(s.Clicking(f.btnAssignCode))
             Assert.Equal("", f.txtSecCode.Text)
             Assert.False(f.btnAssignCode.Enabled)
         Next

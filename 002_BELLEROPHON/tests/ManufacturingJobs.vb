@@ -155,34 +155,34 @@ Public Class ManufacturingJobs
                      Optional ByVal material As String = "STANDARD", Optional ByVal colour As String = "Gloss White", Optional ByVal route As String = Nothing, Optional ByVal madeIn As Boolean = True)
         Dim f = StockRecords()
         f.tbNewItem.Text = code
-        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(code, f.lProductCode.Text)
         ids(code) = CInt(Rows("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Single())
         Dim edit = Sub(box As Label, value As String)
-                       Reveal(box)
+                       Session.Reveal(box)
                        s.Boxes.Run(Sub() Invoke(box, "OnClick", EventArgs.Empty))
                        f.EditBox.Text = value
                        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
                    End Sub
         edit(f.lShortDesc, shortDesc)
         edit(f.lLongDesc, desc)
-        Reveal(f.lStockType)
-        Assert.Empty(PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
-        Reveal(f.chkboxMadeIn)
+        Session.Reveal(f.lStockType)
+        Assert.Empty(s.PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Session.Reveal(f.chkboxMadeIn)
         If madeIn Then s.Boxes.Run(Sub() Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
         If x = 0 Then Return
         For Each size In {New With {.Box = f.lXd, .Value = x}, New With {.Box = f.lyd, .Value = y}, New With {.Box = f.lzd, .Value = z}}
             edit(size.Box, size.Value.ToString)
         Next
-        Reveal(f.lMatType)
-        Assert.Empty(PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
-        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
+        Session.Reveal(f.lMatType)
+        Assert.Empty(s.PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
+        If colour IsNot Nothing Then Assert.Empty(s.PickingRow(colour, Sub() s.Clicking(f.btAddColourSelection)))
         If route Is Nothing Then Return
-        Reveal(f.lvRouteChoices)
+        Session.Reveal(f.lvRouteChoices)
         f.lvRouteChoices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = route).Checked = True
-        Assert.Empty(Click(f.btnAddChkChoices))
+        Assert.Empty(s.Clicking(f.btnAddChkChoices))
     End Sub
 
     ' A part added to a unit's bill of materials in Stock Records (its BOM tab: the part's code, the
@@ -190,14 +190,14 @@ Public Class ManufacturingJobs
     Private Sub Bom(ByVal unit As String, ByVal part As String, ByVal qty As Integer)
         Dim f = StockRecords()
         f.tbCode.Text = unit
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(unit, f.lProductCode.Text)
-        Reveal(f.tbAddCode)
+        Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = part
         f.tbQTY.Text = qty.ToString
         s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedIndex = 0
-        Assert.Empty(Click(f.btAddSubFromCode))
+        Assert.Empty(s.Clicking(f.btAddSubFromCode))
     End Sub
 
     ' Stock Records in edit mode (opened once, then kept).
@@ -205,51 +205,14 @@ Public Class ManufacturingJobs
         Dim page = s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().FirstOrDefault(Function(p) p.Text = "Stock Records")
         If page IsNot Nothing Then Return Session.Find(Of frmStockRecords)(page)
         Dim f = Session.Find(Of frmStockRecords)(Open("Stock Records", group:="Stock & M.R.P"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.chkUnpublish.Checked = True   ' (the search finds unpublished items too)
         Return f
-    End Function
-
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Private Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
-
-    ' Clicks a button as a user does, once it is in view.
-    Private Function Click(ByVal b As Button) As List(Of String)
-        Reveal(b)
-        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return s.Saying(Sub() b.PerformClick())
     End Function
 
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
-
-    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
-    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                       item.Checked = item.Text = text
-                                   Next
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
 
     ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
     ' gate, enters them), the post codes' grid references (no screen enters them);
@@ -285,14 +248,14 @@ Public Class ManufacturingJobs
         Dim f = StockRecords()
         For Each unit In {"BU600", "TU500"}
             f.tbCode.Text = unit
-            Assert.Empty(Click(f.bCodeSearch))
-            Reveal(f.cPub)
+            Assert.Empty(s.Clicking(f.bCodeSearch))
+            Session.Reveal(f.cPub)
             s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
-            Assert.Empty(PickingRow("Gloss White", Sub() Click(f.btAddColourSelection)))
-            Assert.Empty(PickingRow("Classic", Sub() Click(f.btAddRange)))
-            Reveal(f.lvRanges)
+            Assert.Empty(s.PickingRow("Gloss White", Sub() s.Clicking(f.btAddColourSelection)))
+            Assert.Empty(s.PickingRow("Classic", Sub() s.Clicking(f.btAddRange)))
+            Session.Reveal(f.lvRanges)
             f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
-            Reveal(f.lLpInR)
+            Session.Reveal(f.lLpInR)
             s.Boxes.Run(Sub() Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
             f.EditBox.Text = "100"
             s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
@@ -738,8 +701,8 @@ Public Class ManufacturingJobs
         ' the unit's colour White, added in Stock Records; its level's code is what the label scans
         Dim sr = StockRecords()
         sr.tbCode.Text = "BU600"
-        Assert.Empty(Click(sr.bCodeSearch))
-        Assert.Empty(PickingRow("Gloss White", Sub() Click(sr.btAddColourSelection)))
+        Assert.Empty(s.Clicking(sr.bCodeSearch))
+        Assert.Empty(s.PickingRow("Gloss White", Sub() s.Clicking(sr.btAddColourSelection)))
         Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), white).Single()
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)

@@ -59,6 +59,43 @@ Public MustInherit Class Session
         End Try
     End Function
 
+    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
+    Public Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   For Each item As ListViewItem In d.lvPicker.Items
+                                       item.Selected = item.Text = text
+                                       item.Checked = item.Text = text
+                                   Next
+                                   d.btOk.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Saying(stepToRun)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
+    ' Brings a control to the front as a user does: each tab page that holds it is selected.
+    Public Shared Sub Reveal(ByVal c As Control)
+        Dim p = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
+            p = p.Parent
+        End While
+    End Sub
+
+    ' What the boxes said while a button was clicked as a user clicks it, once it is in view.
+    Public Function Clicking(ByVal b As Button) As List(Of String)
+        Reveal(b)
+        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
+        Return Saying(Sub() b.PerformClick())
+    End Function
+
     ' What the boxes said while a step ran.
     Public Function Saying(ByVal stepToRun As Action) As List(Of String)
         Dim n = Boxes.Said.Count

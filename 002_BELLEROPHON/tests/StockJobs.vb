@@ -22,23 +22,6 @@ Public Class StockJobs
         Return s.OpenBehindGate(group, item)
     End Function
 
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Private Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
-
-    ' Clicks a button as a user does, once it is in view.
-    Private Function Click(ByVal b As Button) As List(Of String)
-        Reveal(b)
-        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return s.Saying(Sub() b.PerformClick())
-    End Function
-
     ' A user's click on a check box of the program (the box inside the editor).
     Private Sub Tick(ByVal c As DevExpress.XtraEditors.CheckEdit)
         Dim box = c.Controls.OfType(Of CheckBox)().Single()
@@ -61,13 +44,13 @@ Public Class StockJobs
     ' commercial costs. Gives the screen.
     Private Function StockSupplier(ByVal code As String, ByVal range As String, ByVal supplierName As String, ByVal suppCode As String, ByVal suppDesc As String, Optional ByVal retail As String = Nothing, Optional ByVal commercial As String = Nothing) As frmStockRecords
         Dim f = FindItem(code)
-        Reveal(f.lvRanges)
+        Session.Reveal(f.lvRanges)
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
-        Assert.Empty(PickingRow(supplierName, Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Empty(s.PickingRow(supplierName, Sub() f.btGetSuppliers.PerformClick()))
         s.Boxes.Run(Sub() f.lvSupps.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = supplierName).Selected = True)
         f.tbNewSuppCode.Text = suppCode
         f.tbNewSuppDesc.Text = suppDesc
-        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, s.Clicking(f.btAddNewCode))
         If retail IsNot Nothing Then
             s.Boxes.Run(Sub() f.lvSupplierPrices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = suppCode).Selected = True)
             Edit(f, f.lRetCost, retail)
@@ -204,18 +187,18 @@ Public Class StockJobs
         l.tbBay.Text = "1"
         Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = code
-        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Edit(f, f.lShortDesc, code & " item")
         Edit(f, f.lLongDesc, code & " item")
-        Reveal(f.lStockType)
-        Assert.Empty(PickingRow("Type of " & code, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
-        Reveal(f.cPub)
+        Session.Reveal(f.lStockType)
+        Assert.Empty(s.PickingRow("Type of " & code, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Session.Reveal(f.cPub)
         If Not f.cPub.Checked Then s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
-        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow(range, Sub() s.Clicking(f.btAddRange)))
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
         Edit(f, f.lLpInR, "20")
         Return CInt(s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
@@ -223,7 +206,7 @@ Public Class StockJobs
 
     ' A click on a Stock Records field that opens its edit box, the value typed and Enter pressed.
     Private Sub Edit(ByVal f As frmStockRecords, ByVal field As Label, ByVal value As String)
-        Reveal(field)
+        Session.Reveal(field)
         s.Boxes.Run(Sub() Invoke(field, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible, field.Name & " opens no edit box")
         f.EditBox.Text = value
@@ -330,23 +313,23 @@ Public Class StockJobs
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         Assert.Equal("Edit Mode", f.lbMode.Text)
         For Each code In {"CAB600", "DOOR500"}
             f.tbNewItem.Text = code
-            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         Next
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
         f.tbNewItem.Text = "CAB600"
-        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Click(f.btAddNewItem))
+        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, s.Clicking(f.btAddNewItem))
         f.chkUnpublish.Checked = True
         f.cbFuzzy.Checked = True
         f.tbCode.Text = "cab"
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal("1", f.lblResults.Text)
         Assert.Equal("CAB600", f.lProductCode.Text)
         ' amend: a click on the short description opens its edit box; Enter saves it
-        Reveal(f.lShortDesc)
+        Session.Reveal(f.lShortDesc)
         s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible)
         f.EditBox.Text = "Cabinet 600 wide"
@@ -355,7 +338,7 @@ Public Class StockJobs
         Assert.Equal("Cabinet 600 wide", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
-        Dim said = Click(f.btCopyCode)
+        Dim said = s.Clicking(f.btCopyCode)
         Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
         Assert.Equal("Cabinet 601", s.Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
@@ -363,31 +346,11 @@ Public Class StockJobs
     ' Stock Records finds an item in edit mode, its code typed in and searched for.
     Private Function FindItem(ByVal code As String) As frmStockRecords
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(code, f.lProductCode.Text)
         Return f
-    End Function
-
-    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
-    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                       item.Checked = item.Text = text
-                                   Next
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
     End Function
 
     ' Stock Records' Levels tab adds a location to an item's range and shows it; the same location
@@ -396,12 +359,12 @@ Public Class StockJobs
     Public Sub StockRecordsAddsALocationToAnItemsRange()
         Dim id = StockItemWithARange(71, "PANEL7", "Maple")
         Dim f = FindItem("PANEL7")
-        Reveal(f.lvRangeLevels)
+        Session.Reveal(f.lvRangeLevels)
         f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
-        Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal({"Add this New Location for the Item?"}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
         Assert.Equal(s.Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), s.Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
         Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
-        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
 
     ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
@@ -411,16 +374,16 @@ Public Class StockJobs
         Dim id = StockItemWithARange(72, "DRAWER8", "Beech")
         Dim supplierId = Supplier("RUN", "Runner Supplies")
         Dim f = FindItem("DRAWER8")
-        Reveal(f.lvRanges)
+        Session.Reveal(f.lvRanges)
         f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Beech").Selected = True
-        Assert.Empty(PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Empty(s.PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         Dim tagged = f.lvSupps.Items.Cast(Of ListViewItem)().Single()
         Assert.Equal({"Runner Supplies", "X", supplierId}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
-        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, s.PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         tagged.Selected = True
         f.tbNewSuppCode.Text = "R-800"
         f.tbNewSuppDesc.Text = "Runner 800"
-        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, s.Clicking(f.btAddNewCode))
         Dim r = s.Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
         Assert.Equal({"Runner 800", supplierId, s.Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
@@ -430,13 +393,13 @@ Public Class StockJobs
     <Fact>
     Public Sub StockRecordsSetsAnItemsStructureSizes()
         Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = "SIDE720"
-        Click(f.btAddNewItem)
+        s.Clicking(f.btAddNewItem)
         f.tbCode.Text = "SIDE720"
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         For Each size In {New With {.Box = f.lXd, .Value = "720"}, New With {.Box = f.lyd, .Value = "560"}, New With {.Box = f.lzd, .Value = "18"}}
-            Reveal(size.Box)
+            Session.Reveal(size.Box)
             s.Boxes.Run(Sub() Invoke(size.Box, "OnClick", EventArgs.Empty))
             f.EditBox.Text = size.Value
             s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
@@ -462,15 +425,15 @@ Public Class StockJobs
         c.ChkAvailable.Checked = True
         Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() c.btAdd.PerformClick()))
         Dim f = FindItem("UNIT9")
-        Assert.Empty(PickingRow("Sage", Sub() Click(f.btAddColourSelection)))
-        Reveal(f.tbAddCode)
+        Assert.Empty(s.PickingRow("Sage", Sub() s.Clicking(f.btAddColourSelection)))
+        Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = "HINGE5"
         f.tbQTY.Text = "2"
         s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedItem = "Unhanded"
-        Assert.Empty(Click(f.btAddSubFromCode))
+        Assert.Empty(s.Clicking(f.btAddSubFromCode))
         Assert.Equal("2", s.Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
-        Assert.Empty(Click(f.btCostCurrent))
+        Assert.Empty(s.Clicking(f.btCostCurrent))
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
         Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
@@ -848,7 +811,7 @@ Public Class StockJobs
         Dim id = StockItemWithARange(76, "LEG4", "Chrome")
         ' its range's levels: a maximum of 20 and a minimum of 5 on the Stock Records Levels tab, 2 booked in
         Dim f0 = FindItem("LEG4")
-        Reveal(f0.lvRangeLevels)
+        Session.Reveal(f0.lvRangeLevels)
         s.Boxes.Run(Sub() f0.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Chrome").Selected = True)
         Edit(f0, f0.lrMax, "20")
         Edit(f0, f0.lrMin, "5")

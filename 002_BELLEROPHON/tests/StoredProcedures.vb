@@ -20,20 +20,20 @@ Public Class StoredProcedures
         Dim id = Function(code As String) CInt(s.Sql("SELECT sSTOCKID AS ID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Fields("ID").Value)
         If CInt(s.Sql("SELECT COUNT(*) AS N FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB-1").Fields("N").Value) > 0 Then Return id("CAB-1")
         Dim f = Session.Find(Of frmStockRecords)(s.OpenBehindGate("Stock & M.R.P", "Stock Records"))
-        Reveal(f.btEdit)
+        Session.Reveal(f.btEdit)
         s.Boxes.Run(Sub() f.btEdit.PerformClick())
         For Each d In {({"CAB-1", True}), ({"SIDE-1", True}), ({"HINGE-1", False}), ({"BOARD-OAK", False})}
             f.tbNewItem.Text = CStr(d(0))
             s.Boxes.Run(Sub() f.btAddNewItem.PerformClick())
             If CBool(d(1)) Then
-                Reveal(f.chkboxMadeIn)
+                Session.Reveal(f.chkboxMadeIn)
                 s.Boxes.Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.chkboxMadeIn, {EventArgs.Empty}))
             End If
         Next
         f.chkUnpublish.Checked = True   ' (new items are unpublished)
         f.tbCode.Text = "CAB-1"
         s.Boxes.Run(Sub() f.bCodeSearch.PerformClick())
-        Reveal(f.tbAddCode)
+        Session.Reveal(f.tbAddCode)
         For Each part In {({"SIDE-1", "2"}), ({"HINGE-1", "1"})}
             f.tbAddCode.Text = part(0)
             f.tbQTY.Text = part(1)
@@ -51,16 +51,6 @@ Public Class StoredProcedures
         s.Sql("INSERT INTO s3STOCKCOLOURS (SYSID, sCOLOURID, sSTOCKID) VALUES (?, ?, ?)", 910130, 910120, id("CAB-1"))
         Return id("CAB-1")
     End Function
-
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Private Shared Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
 
     ' Stock Take lists what each location holds (EXEC s3GETSTOCKTAKE ?, ?), publishes it as a take and
     ' loads that take back by its name and date (EXEC s3RETURNSTOCKTAKE1 ?, ?).
