@@ -59,8 +59,8 @@ Public Class FinanceJobs
         If linkOrder = 0 Then NewCustomer(customer)
         Dim f = KeyOrder(customer, custRef, linkOrder, more)
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
-        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
-        If progress IsNot Nothing Then Assert.Empty(Picking(Sub() f.btnLUOrderProgress.PerformClick(), progress))
+        Assert.Empty(s.Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        If progress IsNot Nothing Then Assert.Empty(s.Picking(Sub() f.btnLUOrderProgress.PerformClick(), progress))
         Return CInt(f.lblORDERNO.Text.Substring(2))
     End Function
 
@@ -468,7 +468,7 @@ Public Class FinanceJobs
         Dim o = KeyOrder("Eden Homes", "Kitchen 5")
         Dim ord = CInt(o.lblORDERNO.Text.Substring(2))
         s.Boxes.Run(Sub() o.tcNewOrder.SelectedTab = o.tpPricing)
-        Assert.Empty(Picking(Sub() o.btnLUOrderStatus.PerformClick(), "On Hold"))
+        Assert.Empty(s.Picking(Sub() o.btnLUOrderStatus.PerformClick(), "On Hold"))
         Dim m = Session.Find(Of frmDispAssignOrders)(s.OpenBehindGate("Dispatch", "Assign Orders to Routes"))
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() m.bbiNotAssigned.PerformClick())
@@ -776,7 +776,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
-            Picking(Sub() b.PerformClick())
+            s.Picking(Sub() b.PerformClick())
         Next
         f.txtCustRef.Text = custRef
         If linkOrder <> 0 Then   ' (Collection ticked by a click)
@@ -795,31 +795,6 @@ Public Class FinanceJobs
             s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
         Next
         Return f
-    End Function
-
-    ' Runs a step that opens the program's list pickers one after another, and in each takes the
-    ' row of the next text given (past the texts given, the row it offers first) (OK); gives what
-    ' the boxes said meanwhile.
-    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
-        Dim picked As New List(Of frmPicker)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
-                                   If picked.Count < rows.Length Then
-                                       For Each item As ListViewItem In d.lvPicker.Items
-                                           item.Selected = item.Text = rows(picked.Count)
-                                       Next
-                                   End If
-                                   picked.Add(d)
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
     End Function
 
     ' Sales Orders > New Order keys an order for the customer added in Customers (as above); it is
@@ -847,7 +822,7 @@ Public Class FinanceJobs
         Dim row = f.dgOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(0).Value) = ord)
         Assert.Equal({"Showroom", "Hart Homes", "Enquiry", "Enquiry", "3"}, {CStr(row.Cells(1).Value), CStr(row.Cells(2).Value), CStr(row.Cells(6).Value), CStr(row.Cells(7).Value), CStr(row.Cells(8).Value)})
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
-        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        Assert.Empty(s.Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
         Assert.Equal({"Live Order", "Amend Over"}, {f.txtOrdStatus.Text, f.txtOrdProgress.Text})
         rs = s.Sql("SELECT o.ORDSTATUS, t.rROUTENAME, i.sACTDATE, d.dDATE FROM s3ORDERS o JOIN s3ORDERINFO i ON i.sORDERID = o.SYSID JOIN s3ORDERSCHEDROUTES r ON r.oORDERID = o.SYSID " &
                  "JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE o.SYSID = ?", ord)

@@ -243,7 +243,7 @@ Public Class ManufacturingJobs
         Next
         Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
         r.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
-        Picking(Sub() r.btLUColours.PerformClick(), "White")
+        s.Picking(Sub() r.btLUColours.PerformClick(), "White")
         Assert.Equal({"Add the Colour to the Range?", "The Colour was Added successfully."}, s.Saying(Sub() r.btAddColour.PerformClick()))
         Dim f = StockRecords()
         For Each unit In {"BU600", "TU500"}
@@ -261,31 +261,6 @@ Public Class ManufacturingJobs
             s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
     End Sub
-
-    ' Runs a step that opens the program's list pickers one after another, and in each takes the
-    ' row of the next text given (OK); gives what the boxes said meanwhile.
-    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
-        Dim picked As New List(Of frmPicker)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
-                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
-                                   picked.Add(d)
-                                   If text <> "" Then
-                                       For Each item As ListViewItem In d.lvPicker.Items
-                                           item.Selected = item.Text = text
-                                       Next
-                                   End If
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
 
     ' The fixture's route day, and its orders' numbers by their customer's reference.
     Private Shared deliveryDay As Date
@@ -312,14 +287,14 @@ Public Class ManufacturingJobs
         f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
         s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
-        Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
-        Picking(Sub() f.btnLUDefRange.PerformClick(), "")
-        Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
-        Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
-        Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
-        Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
+        s.Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
+        s.Picking(Sub() f.btnLUDefRange.PerformClick(), "")
+        s.Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
+        s.Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
+        s.Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
+        s.Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
         For Each b In {f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
-            Picking(Sub() b.PerformClick(), "STANDARD")
+            s.Picking(Sub() b.PerformClick(), "STANDARD")
         Next
         f.txtCustRef.Text = custRef
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
@@ -332,7 +307,7 @@ Public Class ManufacturingJobs
             s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
         Next
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
-        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
+        Assert.Empty(s.Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
         Assert.Equal("Live Order", f.txtOrdStatus.Text)
         Return CInt(f.lblORDERNO.Text.Substring(2))
     End Function

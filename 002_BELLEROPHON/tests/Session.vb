@@ -42,12 +42,21 @@ Public MustInherit Class Session
         Return Main.xtcMain.SelectedTabPage
     End Function
 
-    ' Runs a step that opens the program's list picker, and takes the row it offers first (OK); gives
-    ' what the boxes said meanwhile.
-    Public Function Picking(ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
+    ' Runs a step that opens the program's list pickers one after another, and in each takes the
+    ' row of the next text given (past the texts given, or for a text "", the row it offers first)
+    ' (OK); gives what the boxes said meanwhile.
+    Public Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
+        Dim picked As New List(Of frmPicker)
+        Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
+                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
+                                   picked.Add(d)
+                                   If text <> "" Then
+                                       For Each item As ListViewItem In d.lvPicker.Items
+                                           item.Selected = item.Text = text
+                                       Next
+                                   End If
                                    d.btOk.PerformClick()
                                Next
                            End Sub
