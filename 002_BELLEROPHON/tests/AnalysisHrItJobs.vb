@@ -62,7 +62,7 @@ Public MustInherit Class AnalysisHrItSteps
         If Not found().EOF Then Return CInt(found().Fields(0).Value)
         EnterOutlet(1, "Head Office")
         If s.Sql("SELECT SYSID FROM s3CUSTOMERCREDIT").EOF Then
-            Dim l = SystemOption(Of frmLUMaint)(Function(m) m.bbiLUMaint)
+            Dim l = s.SysScreen(Of frmLUMaint)(Function(m) m.bbiLUMaint)
             For Each code In {({"Credit Codes", "cCODE", "C30"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
                 l.GridViewTables.FocusedRowHandle = Enumerable.Range(0, l.GridViewTables.RowCount).Single(Function(i) CStr(l.GridViewTables.GetRowCellValue(i, "Table")) = code(0))
                 s.Boxes.Run(Sub() Click(l.btnAddNew))
@@ -92,7 +92,7 @@ Public MustInherit Class AnalysisHrItSteps
     Protected Function EnterOutlet(ByVal no As Integer, ByVal name As String) As Integer
         Dim found = Function() s.Sql("SELECT SYSID FROM s3SALESOUTLETS WHERE NAME = ?", name)
         If found().EOF Then
-            Dim f = SystemOption(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
+            Dim f = s.SysScreen(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
             f.txtOutletNo.Text = no.ToString() : f.txtAccNo.Text = "OUT" & no : f.txtOutletName.Text = name : f.txtCredLimit.Text = "500"
             f.cboxStatus.Text = "OK" : f.cboxType.Text = "System" : f.cboxDivision.Text = "System"
             f.txtAdd1.Text = "1 " & name : f.txtTelNo.Text = "0123"
@@ -123,7 +123,7 @@ Public MustInherit Class AnalysisHrItSteps
     Protected Function EnterStaff(ByVal forename As String, ByVal surname As String, ByVal department As String, ByVal custServ As Boolean, Optional ByVal user As Boolean = False) As Integer
         Dim found = Function() s.Sql("SELECT SYSID FROM s3STAFF WHERE FORENAME = ? AND SURNAME = ?", forename, surname)
         If found().EOF Then
-            Dim f = SystemOption(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+            Dim f = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
             s.Boxes.Run(Sub() Click(f.btnClear))
             f.txtForename.Text = forename
             f.txtSurname.Text = surname
@@ -148,7 +148,7 @@ Public MustInherit Class AnalysisHrItSteps
     ' enters them (once a session).
     Protected Sub EnterDivision(ByVal name As String, ByVal code As String, Optional ByVal custType As String = Nothing, Optional ByVal custCode As String = Nothing)
         If Not s.Sql("SELECT SYSID FROM s3STAFFDIVISIONS WHERE DIVISION = ?", name).EOF Then Return
-        Dim d = SystemOption(Of frmCustTypes)(Function(m) m.bbiDivisions)
+        Dim d = s.SysScreen(Of frmCustTypes)(Function(m) m.bbiDivisions)
         d.txtDivName.Text = name
         d.txtDivCode.Text = code
         Assert.Empty(s.Saying(Sub() Click(d.btnAddNewDiv)))
@@ -158,18 +158,6 @@ Public MustInherit Class AnalysisHrItSteps
         d.cboxCustDivision.SelectedItem = name
         Assert.Empty(s.Saying(Sub() Click(d.btnAddNewCust)))
     End Sub
-
-    ' Opens System Options afresh from the application menu and clicks one of its items; gives the
-    ' screen of type T it opened.
-    Protected Function SystemOption(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-        s.Boxes.Run(Sub() item(m).PerformClick())
-        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
-    End Function
 
     ' The communication and request types a call is logged with, as Log Maintenance adds them
     ' (once a session).
@@ -506,7 +494,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub StaffAndUsersListsTheFirstUser()
         Dim f As frmStaffAndUser = Nothing
-        Assert.Empty(s.Saying(Sub() f = SystemOption(Of frmStaffAndUser)(Function(m) m.bbiStaff)))
+        Assert.Empty(s.Saying(Sub() f = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)))
         Dim admin = Enumerable.Range(0, f.gvStaff.RowCount).Single(Function(r) CStr(f.gvStaff.GetRowCellValue(r, "UserName")) = "ADMIN")
         Assert.Equal({"System", "Administrator", "System", "Administration", "10", "System"},
                      {"Forename", "Surname", "Division", "Dept", "Lvl", "CustType"}.Select(Function(c) CStr(f.gvStaff.GetRowCellValue(admin, c))))
@@ -579,7 +567,7 @@ Public Class AnalysisHrItJobs
         Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
         Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
         ' Report Admin, from System Options
-        Dim a = SystemOption(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
+        Dim a = s.SysScreen(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
         Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
         a.cbDivision.SelectedItem = "Intake"
         a.cbGrouping.SelectedItem = "Customer Type"

@@ -50,26 +50,10 @@ Public MustInherit Class BetaScreens
         Return s.Saying(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)}))
     End Function
 
-    ' Opens System Options afresh from the application menu.
-    Protected Function SystemOptions() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
-    ' A System Options screen opened afresh by its ribbon button.
-    Protected Function SysScreen(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
-        Dim m = SystemOptions()
-        s.Boxes.Run(Sub() item(m).PerformClick())
-        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
-    End Function
-
     ' A member of staff who sells, as a user enters one in Staff/Users: Clear, the names, the shipped
     ' division and department, Save New Staff (Yes), then Can Sell ticked on the saved row.
     Protected Sub EnterSeller(ByVal forename As String, ByVal surname As String)
-        Dim f = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+        Dim f = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
         s.Clicking(f.btnClear)
         f.txtForename.Text = forename : f.txtSurname.Text = surname
         f.cboxDivision.SelectedItem = "System" : f.cboxDept.SelectedItem = "Administration"
@@ -77,14 +61,6 @@ Public MustInherit Class BetaScreens
         Assert.Equal(surname, CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Surname")))
         Assert.Empty(s.Saying(Sub() f.clboxOpts.Items(3).CheckState = CheckState.Checked))
     End Sub
-
-    ' Opens a link of a group (behind the trial's gate) with its tab closed first.
-    Protected Function OpenFresh(ByVal group As String, ByVal item As String) As XtraTabPage
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of XtraTabPage)().Where(Function(x) x.Text = item).ToList()
-            p.Dispose()
-        Next
-        Return s.OpenBehindGate(group, item)
-    End Function
 
     ' A click on a control that has no PerformClick, as its Click handler sees it.
     Protected Function ClickOn(ByVal c As Control) As List(Of String)
@@ -99,14 +75,14 @@ Public MustInherit Class BetaScreens
     ' takes the list price typed on it. Gives the item's stock id.
     Protected Function StockItem(ByVal code As String, ByVal range As String, Optional ByVal price As Integer = 20, Optional ByVal type As String = Nothing, Optional ByVal colour As String = Nothing) As String
         If s.Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", range) = "0" Then
-            Dim r = Session.Find(Of frmRanges)(OpenFresh("Stock & M.R.P", "Ranges"))
+            Dim r = Session.Find(Of frmRanges)(s.OpenFresh("Stock & M.R.P", "Ranges"))
             r.txtRangeName.Text = range
             s.Picking(Sub() r.btLUPriceGroup.PerformClick())
             s.Picking(Sub() r.btLUCatType.PerformClick())
             r.cbAvail.Checked = True
             Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Clicking(r.btAddRange))
         End If
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh("Stock & M.R.P", "Stock Records"))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh("Stock & M.R.P", "Stock Records"))
         Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = code
         Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
@@ -164,7 +140,7 @@ Public Class BetaJobs
     Private Sub EnterShared()
         If entered Is s.Main Then Return
         entered = s.Main
-        Dim lu = SysScreen(Of frmLUMaint)(Function(m) m.bbiLUMaint)
+        Dim lu = s.SysScreen(Of frmLUMaint)(Function(m) m.bbiLUMaint)
         For Each t In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
             lu.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lu.GridViewTables.RowCount).Single(Function(i) CStr(lu.GridViewTables.GetRowCellValue(i, "Table")) = t(0))
             s.Clicking(lu.btnAddNew)
@@ -172,20 +148,20 @@ Public Class BetaJobs
             If t(1) = "cCODE" Then lu.GridViewTableDetails.SetRowCellValue(lu.GridViewTableDetails.RowCount - 1, "cTERMS", "30 days")
             Assert.Equal({"Save the New Table Information?"}, s.Clicking(lu.btnSaveNew))
         Next
-        Dim ct = SysScreen(Of frmCustTypes)(Function(m) m.bbiDivisions)
+        Dim ct = s.SysScreen(Of frmCustTypes)(Function(m) m.bbiDivisions)
         ct.txtCustName.Text = "Trade" : ct.txtCustCode.Text = "TRADE" : ct.cboxCustDivision.SelectedItem = "System" : ct.chkboxAutoCalc.Checked = True
         Assert.Empty(s.Clicking(ct.btnAddNewCust))
-        Dim so = SysScreen(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
+        Dim so = s.SysScreen(Of frmSalesOutlets)(Function(m) m.bbiSalesOutlets)
         so.txtOutletNo.Text = "1" : so.txtAccNo.Text = "SHOW1" : so.txtOutletName.Text = "Showroom" : so.txtCredLimit.Text = "0"
         so.cboxStatus.Text = "OK" : so.cboxType.Text = "Trade" : so.cboxDivision.Text = "System" : so.txtAdd1.Text = "1 Mill Lane" : so.txtTelNo.Text = "0123"
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."}, s.Clicking(so.btnAddNew))
         EnterSeller("Sally", "Sales")
-        Dim su = SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+        Dim su = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
         Dim jr = Session.Find(Of frmStaffRole)(su.xtcStaffNew.TabPages(1))
         Session.Reveal(jr.comboStaff)
         jr.txtCustRole.Text = "Campaigner" : jr.comboStaff.SelectedIndex = 0 : jr.comboEscStaff.SelectedIndex = 0 : jr.comboType.SelectedItem = "Campaign"
         Assert.Empty(s.Clicking(jr.bttnAddRole))
-        Dim ta = SysScreen(Of frmNewTask)(Function(m) m.bbiCRMTaskAdmin)
+        Dim ta = s.SysScreen(Of frmNewTask)(Function(m) m.bbiCRMTaskAdmin)
         For Each t In {({"Mail shot", "3", "Send the leaflet"}), ({"Follow-up call", "5", "Ring the customer"})}
             ta.lsbTaskType.SelectedItem = "Campaign"
             s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ta.lsbTaskType, {EventArgs.Empty}))
@@ -212,7 +188,7 @@ Public Class BetaJobs
         Dim co = Session.Find(Of frmColours)(s.OpenBehindGate("Stock & M.R.P", "Colours"))
         co.tbColourName.Text = "Ivory" : co.tbCode.Text = "IV" : co.tbDescription.Text = "Ivory" : co.ChkAvailable.Checked = True
         Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() co.btAdd.PerformClick()))
-        Dim sm = SystemOptions()
+        Dim sm = s.SysMenu()
         Dim ml = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
         sm.bSOMaint = True
         For Each l In {({"Type", "STANDARD"}), ({"Charge Type", "INVOICE"}), ({"Cross Charge", "NONE"}), ({"New/Additional", "NEW"}), ({"Full/Sundry", "FULL"})}
@@ -277,7 +253,7 @@ Public Class BetaJobs
     ' level added; a Type already there is refused.
     <Fact>
     Public Sub SalesOrderMaintAddsOrderLevelsAndRefusesOneThere()
-        Dim sm = SystemOptions()
+        Dim sm = s.SysMenu()
         Dim f = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
         sm.bSOMaint = True
         Dim levels = f.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().ToList()
@@ -369,7 +345,7 @@ Public Class BetaJobs
     Public Sub SalesNewKeysAnOrderAndMakesItLive()
         EnterShared()
         ' (a stock type for both items whose order lines are not split one a unit, as Stock Types adds it)
-        Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types"))
+        Dim types = Session.Find(Of frmStockTypes)(s.OpenFresh("Stock & M.R.P", "Stock Types"))
         types.txtCode.Text = "50" : types.txtDesc.Text = "Doors" : types.chkboxSplit.Checked = False
         Assert.Empty(s.Clicking(types.btnAddNew))
         Dim door = StockItem("DOOR1", "Shaker", 20, "Doors", "Ivory")

@@ -95,8 +95,8 @@ Public Class FinanceJobs
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = "Please Select a New Report to Import").ToList()
-                                   Dim box = Inner(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                                   Dim open = Inner(Of Button)(d).First(Function(x) x.Text.Replace("&", "") = "Open")
+                                   Dim box = Session.All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                   Dim open = Session.All(Of Button)(d).First(Function(x) x.Text.Replace("&", "") = "Open")
                                    box.Text = folder   ' (into the file's folder first, whichever folder the dialog opened in)
                                    open.PerformClick()
                                    box.Text = file
@@ -111,16 +111,6 @@ Public Class FinanceJobs
             IO.Directory.Delete(folder, True)
         End Try
         Return CInt(store.gvReports.GetRowCellValue(Enumerable.Range(0, store.gvReports.RowCount).Single(Function(i) CStr(store.gvReports.GetRowCellValue(i, "Report Name")) = name), "ID"))
-    End Function
-
-    ' The controls of type T inside a control, at any depth.
-    Private Shared Function Inner(Of T As Control)(ByVal parent As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then found.Add(DirectCast(c, T))
-            found.AddRange(Inner(Of T)(c))
-        Next
-        Return found
     End Function
 
     ' Invoices lists the despatched order (keyed, made live and despatched through the order

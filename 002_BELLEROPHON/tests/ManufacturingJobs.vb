@@ -162,22 +162,22 @@ Public Class ManufacturingJobs
         ids(code) = CInt(Rows("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Single())
         Dim edit = Sub(box As Label, value As String)
                        Session.Reveal(box)
-                       s.Boxes.Run(Sub() Invoke(box, "OnClick", EventArgs.Empty))
+                       s.Boxes.Run(Sub() Session.Invoke(box, "OnClick", EventArgs.Empty))
                        f.EditBox.Text = value
-                       s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                       s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
                    End Sub
         edit(f.lShortDesc, shortDesc)
         edit(f.lLongDesc, desc)
         Session.Reveal(f.lStockType)
-        Assert.Empty(s.PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Assert.Empty(s.PickingRow(type, Sub() Session.Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
         Session.Reveal(f.chkboxMadeIn)
-        If madeIn Then s.Boxes.Run(Sub() Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
+        If madeIn Then s.Boxes.Run(Sub() Session.Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
         If x = 0 Then Return
         For Each size In {New With {.Box = f.lXd, .Value = x}, New With {.Box = f.lyd, .Value = y}, New With {.Box = f.lzd, .Value = z}}
             edit(size.Box, size.Value.ToString)
         Next
         Session.Reveal(f.lMatType)
-        Assert.Empty(s.PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
+        Assert.Empty(s.PickingRow(material, Sub() Session.Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
         If colour IsNot Nothing Then Assert.Empty(s.PickingRow(colour, Sub() s.Clicking(f.btAddColourSelection)))
         If route Is Nothing Then Return
         Session.Reveal(f.lvRouteChoices)
@@ -195,7 +195,7 @@ Public Class ManufacturingJobs
         Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = part
         f.tbQTY.Text = qty.ToString
-        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedIndex = 0
         Assert.Empty(s.Clicking(f.btAddSubFromCode))
     End Sub
@@ -209,10 +209,6 @@ Public Class ManufacturingJobs
         f.chkUnpublish.Checked = True   ' (the search finds unpublished items too)
         Return f
     End Function
-
-    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
 
     ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
     ' gate, enters them), the post codes' grid references (no screen enters them);
@@ -250,15 +246,15 @@ Public Class ManufacturingJobs
             f.tbCode.Text = unit
             Assert.Empty(s.Clicking(f.bCodeSearch))
             Session.Reveal(f.cPub)
-            s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
+            s.Boxes.Run(Sub() Session.Invoke(f.cPub, "OnClick", EventArgs.Empty))
             Assert.Empty(s.PickingRow("Gloss White", Sub() s.Clicking(f.btAddColourSelection)))
             Assert.Empty(s.PickingRow("Classic", Sub() s.Clicking(f.btAddRange)))
             Session.Reveal(f.lvRanges)
             f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
             Session.Reveal(f.lLpInR)
-            s.Boxes.Run(Sub() Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
+            s.Boxes.Run(Sub() Session.Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
             f.EditBox.Text = "100"
-            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
     End Sub
 

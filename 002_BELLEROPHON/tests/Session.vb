@@ -155,7 +155,8 @@ Public MustInherit Class Session
         End Try
     End Function
 
-    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+    ' The controls of type T inside a control, at any depth.
+    Public Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each c As Control In parent.Controls
             If TypeOf c Is T Then found.Add(DirectCast(c, T))
@@ -181,6 +182,26 @@ Public MustInherit Class Session
             timer.Stop()
         End Try
         Assert.True(done, GetType(T).Name & " did not show")
+    End Sub
+
+    ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides
+    ' (OpenBehindGate).
+    Public Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
+        For Each p In Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = item).ToList()
+            p.Dispose()
+        Next
+        Return OpenBehindGate(group, item)
+    End Function
+
+    ' Opens System Options afresh and clicks one of its items; gives the screen of type T it opened.
+    Public Function SysScreen(Of T As Control)(ByVal item As Func(Of mySysMenu, DevExpress.XtraBars.BarItem)) As T
+        Dim m = SysMenu()
+        Return Screen(Of T)(m, item(m))
+    End Function
+
+    ' Runs a protected method of a control (an On... event raiser) as the control itself does.
+    Public Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
     ' Runs a statement on the session's connection, its values given as parameters (?).

@@ -13,15 +13,6 @@ Public Class StockJobs
         Me.s = s
     End Sub
 
-    ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
-    ' group becomes the active one, as its header's click makes it, and the link is clicked.
-    Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
-            p.Dispose()
-        Next
-        Return s.OpenBehindGate(group, item)
-    End Function
-
     ' A user's click on a check box of the program (the box inside the editor).
     Private Sub Tick(ByVal c As DevExpress.XtraEditors.CheckEdit)
         Dim box = c.Controls.OfType(Of CheckBox)().Single()
@@ -30,7 +21,7 @@ Public Class StockJobs
 
     ' A supplier saved through Suppliers (its name, code and first address line). Gives its id.
     Private Function Supplier(ByVal code As String, ByVal name As String) As String
-        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        Dim f = Session.Find(Of frmSupps)(s.OpenFresh(Stock, "Suppliers"))
         s.Boxes.Run(Sub() f.btnReset.PerformClick())
         f.txtSuppName.Text = name
         f.txtSuppCode.Text = code
@@ -86,18 +77,18 @@ Public Class StockJobs
                 outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
                 outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
                 outlets.txtAdd1.Text = "1 Mill Lane" : outlets.txtTelNo.Text = "0123"
-                s.Boxes.Run(Sub() Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
             End If
             s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
             Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
             For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
                 Dim v = lookups.GridViewTables
                 v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Table")) = row(0))
-                s.Boxes.Run(Sub() Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
                 lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
-                s.Boxes.Run(Sub() Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
             Next
-            Dim c = Session.Find(Of frmCusts)(OpenFresh("Help Desk", "Customers"))
+            Dim c = Session.Find(Of frmCusts)(s.OpenFresh("Help Desk", "Customers"))
             s.Boxes.Run(Sub() c.btnNew.PerformClick())
             c.txtCustName.Text = "Stock Room"
             c.txtCreditLimit.Text = "1000"
@@ -112,7 +103,7 @@ Public Class StockJobs
         Dim no As String = Nothing
         s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
         Try
-            Dim menu = Session.Find(Of myPurchasingMenu)(OpenFresh("Finance", "Purchasing"))
+            Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
             s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
             Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
             f.cboxSuppName.SelectedItem = supplierName
@@ -142,9 +133,9 @@ Public Class StockJobs
             s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
             Dim a = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
             Dim order = a.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = no)
-            Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
+            Session.Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
             s.Boxes.Run(Sub() order.Selected = True)
-            Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
+            Session.Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
             a.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter1.Text), 1)
             a.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter2.Text), 1)
             Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
@@ -171,22 +162,22 @@ Public Class StockJobs
     ' the range (which writes its costing and levels rows: maximum 1, minimum 0) and gives the range a
     ' list price of 20. Gives the item's stock id.
     Private Function StockItemWithARange(ByVal typeCode As Integer, ByVal code As String, ByVal range As String) As Integer
-        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         t.txtCode.Text = CStr(typeCode)
         t.txtDesc.Text = "Type of " & code
         Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
-        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         r.txtRangeName.Text = range
         s.Picking(Sub() r.btLUPriceGroup.PerformClick())
         s.Picking(Sub() r.btLUCatType.PerformClick())
         Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
-        Dim l = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        Dim l = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
         l.tbBase.Text = "BIN" & code
         l.tbRow.Text = "1"
         l.tbRack.Text = "A"
         l.tbBay.Text = "1"
         Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
         Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = code
         Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
@@ -195,9 +186,9 @@ Public Class StockJobs
         Edit(f, f.lShortDesc, code & " item")
         Edit(f, f.lLongDesc, code & " item")
         Session.Reveal(f.lStockType)
-        Assert.Empty(s.PickingRow("Type of " & code, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Assert.Empty(s.PickingRow("Type of " & code, Sub() Session.Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
         Session.Reveal(f.cPub)
-        If Not f.cPub.Checked Then s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
+        If Not f.cPub.Checked Then s.Boxes.Run(Sub() Session.Invoke(f.cPub, "OnClick", EventArgs.Empty))
         Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow(range, Sub() s.Clicking(f.btAddRange)))
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
         Edit(f, f.lLpInR, "20")
@@ -207,10 +198,10 @@ Public Class StockJobs
     ' A click on a Stock Records field that opens its edit box, the value typed and Enter pressed.
     Private Sub Edit(ByVal f As frmStockRecords, ByVal field As Label, ByVal value As String)
         Session.Reveal(field)
-        s.Boxes.Run(Sub() Invoke(field, "OnClick", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(field, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible, field.Name & " opens no edit box")
         f.EditBox.Text = value
-        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Assert.Equal(value, field.Text)
     End Sub
 
@@ -224,7 +215,7 @@ Public Class StockJobs
     ' does: the item found by its code, "Only Show Locations Assigned to Item" ticked off to list
     ' every location, the location picked and the current level updated. Gives the screen.
     Private Function BookIn(ByVal code As String, ByVal location As String, ByVal qty As Integer) As frmStockBookInOut
-        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
+        Dim f = Session.Find(Of frmStockBookInOut)(s.OpenFresh(Stock, "Stock Book In/Out"))
         f.txtCodeSearch.Text = code
         Press(f.txtCodeSearch)
         Assert.Equal(1, f.gvResults.RowCount)
@@ -246,14 +237,10 @@ Public Class StockJobs
         Return found
     End Function
 
-    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
     ' Stock Types adds a type to its grid and refuses a second one of the same code.
     <Fact>
     Public Sub StockTypesAddsATypeAndRefusesADuplicate()
-        Dim f = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim f = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         f.txtCode.Text = "BOARD"
         f.txtDesc.Text = "Boards"
         Assert.Empty(s.Saying(Sub() f.btnAddNew.PerformClick()))
@@ -266,7 +253,7 @@ Public Class StockJobs
     ' Colours saves a new colour after asking and wants every field filled.
     <Fact>
     Public Sub ColoursAddsAColour()
-        Dim f = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        Dim f = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
         f.tbColourName.Text = "Beech"
         f.tbCode.Text = "BEE"
         f.tbDescription.Text = "Light beech"
@@ -280,7 +267,7 @@ Public Class StockJobs
     ' Locations adds a location to its list; a blank Bay is refused.
     <Fact>
     Public Sub LocationsAddsALocation()
-        Dim f = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        Dim f = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
         f.tbBase.Text = "WH1"
         f.tbRow.Text = "1"
         f.tbRack.Text = "1"
@@ -296,7 +283,7 @@ Public Class StockJobs
     ' Suppliers saves a new supplier after asking and shows it; a second one of the same code is refused.
     <Fact>
     Public Sub SuppliersAddsASupplier()
-        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        Dim f = Session.Find(Of frmSupps)(s.OpenFresh(Stock, "Suppliers"))
         s.Boxes.Run(Sub() f.btnReset.PerformClick())
         f.txtSuppName.Text = "Timber Co"
         f.txtSuppCode.Text = "TIM01"
@@ -312,7 +299,7 @@ Public Class StockJobs
     ' copies it to a new code; a code that exists already is refused.
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
         Assert.Empty(s.Clicking(f.btEdit))
         Assert.Equal("Edit Mode", f.lbMode.Text)
         For Each code In {"CAB600", "DOOR500"}
@@ -330,10 +317,10 @@ Public Class StockJobs
         Assert.Equal("CAB600", f.lProductCode.Text)
         ' amend: a click on the short description opens its edit box; Enter saves it
         Session.Reveal(f.lShortDesc)
-        s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible)
         f.EditBox.Text = "Cabinet 600 wide"
-        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
         Assert.Equal("Cabinet 600 wide", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
@@ -345,7 +332,7 @@ Public Class StockJobs
 
     ' Stock Records finds an item in edit mode, its code typed in and searched for.
     Private Function FindItem(ByVal code As String) As frmStockRecords
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
         Assert.Empty(s.Clicking(f.btEdit))
         f.tbCode.Text = code
         Assert.Empty(s.Clicking(f.bCodeSearch))
@@ -392,7 +379,7 @@ Public Class StockJobs
     ' saved to the item's structure row.
     <Fact>
     Public Sub StockRecordsSetsAnItemsStructureSizes()
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
         Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = "SIDE720"
         s.Clicking(f.btAddNewItem)
@@ -400,9 +387,9 @@ Public Class StockJobs
         Assert.Empty(s.Clicking(f.bCodeSearch))
         For Each size In {New With {.Box = f.lXd, .Value = "720"}, New With {.Box = f.lyd, .Value = "560"}, New With {.Box = f.lzd, .Value = "18"}}
             Session.Reveal(size.Box)
-            s.Boxes.Run(Sub() Invoke(size.Box, "OnClick", EventArgs.Empty))
+            s.Boxes.Run(Sub() Session.Invoke(size.Box, "OnClick", EventArgs.Empty))
             f.EditBox.Text = size.Value
-            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
         Dim r = s.Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
         Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
@@ -418,7 +405,7 @@ Public Class StockJobs
         ' hides its Lift Cost and Copy Cost buttons)
         s.Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
         ' a colour (Colours), given to the item on its Colours tab; two of the part on its BOM tab
-        Dim c = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        Dim c = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
         c.tbColourName.Text = "Sage"
         c.tbCode.Text = "SAG"
         c.tbDescription.Text = "Sage"
@@ -429,7 +416,7 @@ Public Class StockJobs
         Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = "HINGE5"
         f.tbQTY.Text = "2"
-        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedItem = "Unhanded"
         Assert.Empty(s.Clicking(f.btAddSubFromCode))
         Assert.Equal("2", s.Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
@@ -470,7 +457,7 @@ Public Class StockJobs
     ' quantity, range and the current level before and after it; a search by user name finds them.
     <Fact>
     Public Sub StockTransactionsListsTheMoves()
-        Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
+        Dim f = Session.Find(Of frmStockTrans)(s.OpenFresh(Stock, "Stock Transactions"))
         f.rdSearchBy.SelectedIndex = 3
         f.txtSearch.Text = "ADMIN"
         Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
@@ -490,7 +477,7 @@ Public Class StockJobs
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
         Dim id = StockItemWithARange(74, "PLINTH1", "Plain")
         BookIn("PLINTH1", "BINPLINTH1", 8)
-        Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
+        Dim f = Session.Find(Of frmStockTake)(s.OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         Assert.Equal({"Please fill in required data"}, s.Saying(Sub() f.btList.PerformClick()))
         f.tbName.Text = "Plinth count"
@@ -501,7 +488,7 @@ Public Class StockJobs
         Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, s.Saying(Sub() f.bPublish.PerformClick()))
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
-        s.Boxes.Run(Sub() Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
         f.tbLoadName.SelectedItem = "Plinth count"
         Assert.Empty(s.Saying(Sub() f.btLoad.PerformClick()))
         Dim row = f.dgvStockList.Rows(0)
@@ -520,7 +507,7 @@ Public Class StockJobs
     Public Sub StockExportWritesTheItemsToAFile()
         StockItemWithARange(75, "WORKTOP1", "Country")
         Dim country = "Country (" & RangeId("Country") & ")"
-        Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
+        Dim f = Session.Find(Of frmExport)(s.OpenFresh(Stock, "Stock Export"))
         Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
         notRequired.Checked = False
         Assert.Equal({"You must at least tick one Catalogue Type."}, s.Saying(Sub() f.btnExports.PerformClick()))
@@ -549,12 +536,12 @@ Public Class StockJobs
     Public Sub SupplierStockImportAddsTheFilesItems()
         ' the supplier, range and stock type, entered through Suppliers, Ranges and Stock Types
         Dim supplierId = Supplier("IMP01", "Import Supplies")
-        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         r.txtRangeName.Text = "Import Shaker"
         s.Picking(Sub() r.btLUPriceGroup.PerformClick())
         s.Picking(Sub() r.btLUCatType.PerformClick())
         Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
-        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         t.txtCode.Text = "97"
         t.txtDesc.Text = "Doors"
         Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
@@ -563,7 +550,7 @@ Public Class StockJobs
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
             "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
-        Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
+        Dim f = Session.Find(Of frmSuppStockImp)(s.OpenFresh(Stock, "Supplier Stock Import"))
         Assert.Equal({"You haven't selected a Stock File to Import."}, s.Saying(Sub() f.btnAddProds.PerformClick()))
         s.WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
         Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
@@ -592,7 +579,7 @@ Public Class StockJobs
         Dim po = PurchaseOrder("Hinge Supplies", "HINGE9", 6, "HGS-6")
         Dim line = s.Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
 
-        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
+        Dim f = Session.Find(Of frmGoodsIn)(s.OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
         s.Picking(Sub() f.btSupFind.PerformClick())
@@ -616,7 +603,7 @@ Public Class StockJobs
         Assert.Equal("6", f.tbReq.Text)
         f.tbQTYREC.Text = "4"
         Assert.True(f.cbReason.Visible)
-        s.Boxes.Run(Sub() Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
         f.cbReason.SelectedItem = "Missing"
         Dim no As New MessageBoxes(2)   ' no labels printed
         no.Run(Sub() f.btUpdate.PerformClick())
@@ -648,7 +635,7 @@ Public Class StockJobs
         ' its supplier's prices (retail 10, commercial 6 for a pack of 1) on the Stock Records Ranges tab
         Supplier("PNL", "Panel Supplies")
         StockSupplier("PANEL9", "Panel", "Panel Supplies", "P-9", "Panel 9", "10", "6")
-        Dim page = OpenFresh(Stock, "Stock Valuations")
+        Dim page = s.OpenFresh(Stock, "Stock Valuations")
         Dim f = Session.Find(Of frmStockVals)(page)
         f.txtStockSearch.Text = "PANEL9"
         Dim value = Function()
@@ -674,7 +661,7 @@ Public Class StockJobs
         Supplier("EXP", "Expected Supplies")
         StockSupplier("BRACKET1", "Bracket", "Expected Supplies", "EX-1", "Bracket", "1", "1")
         Dim po = PurchaseOrder("Expected Supplies", "BRACKET1", 3, "REF-A")
-        Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
+        Dim f = Session.Find(Of frmExpectedDels)(s.OpenFresh("Goods In", "Expected/Overdue Deliveries"))
         Dim wanted = Today.AddDays(1)
         If wanted.DayOfWeek = DayOfWeek.Monday Then s.Boxes.Run(Sub() f.btnForward.PerformClick())   ' (next week's)
         Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(wanted.DayOfWeek) + 6) Mod 7)
@@ -687,7 +674,7 @@ Public Class StockJobs
     <Fact>
     Public Sub RouteMaintenanceAddsARouteType()
         DefaultMachineGroup(7986001, "Cutting")
-        Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
+        Dim f = Session.Find(Of frmRouteMaintenance)(s.OpenFresh(Stock, "Route Maintenance"))
         Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
         f.ChkX.Checked = True
@@ -714,7 +701,7 @@ Public Class StockJobs
         types.txtCustCode.Text = "TRD"
         types.cboxCustDivision.SelectedItem = "Trade"
         Assert.Empty(s.Saying(Sub() types.btnAddNewCust.PerformClick()))
-        Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
         Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
@@ -727,7 +714,7 @@ Public Class StockJobs
     <Fact>
     Public Sub RoutesAddsARouteStage()
         DefaultMachineGroup(7989001, "Edging")
-        Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
+        Dim f = Session.Find(Of frmAddRoute)(s.OpenFresh(Stock, "Routes"))
         f.tbRoute.Text = "Edge band"
         f.tbCode.Text = "EB1"
         Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.btAddColourSelection.PerformClick()))
@@ -742,7 +729,7 @@ Public Class StockJobs
     ' and lists them; a range whose name is taken already is refused.
     <Fact>
     Public Sub RangesAddsTwoRangesAndRefusesADuplicate()
-        Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim f = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         For Each name In {"Oak Shaker", "Walnut Slab"}
             f.txtRangeName.Text = name
             s.Picking(Sub() f.btLUPriceGroup.PerformClick())
@@ -762,7 +749,7 @@ Public Class StockJobs
     <Fact>
     Public Sub RoutesNewAddsARouteStage()
         DefaultMachineGroup(7992001, "Drilling")
-        Dim f = Session.Find(Of frmRoutes)(OpenFresh(Stock, "Routes New"))
+        Dim f = Session.Find(Of frmRoutes)(s.OpenFresh(Stock, "Routes New"))
         f.TxtRouteName.Text = "Hinge bore"
         f.TxtCode.Text = "HB1"
         f.TxtCost.Text = "1.5"
@@ -785,8 +772,8 @@ Public Class StockJobs
         StockSupplier("KNOB3", "Brass", "Knob Supplies", "K-3", "Knob 3", "10", "6")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {"0," & supplierId & ",Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
-        Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
-        s.WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        Dim f = Session.Find(Of frmImport)(s.OpenFresh(Stock, "Update Products"))
+        s.WithFile("Open", file, Sub() Session.Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
         Assert.Equal(file, f.tbFileName.Text)
         s.Boxes.Run(Sub() f.Button1.PerformClick())
         Assert.Equal("K-3", CStr(f.dgvImp.Rows(0).Cells("SUPPCODE").Value))
@@ -816,7 +803,7 @@ Public Class StockJobs
         Edit(f0, f0.lrMax, "20")
         Edit(f0, f0.lrMin, "5")
         BookIn("LEG4", "BINLEG4", 2)
-        Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
+        Dim f = Session.Find(Of frmMRP)(s.OpenFresh(Stock, "M.R.P"))
         Dim said = s.Saying(Sub() f.Button1.PerformClick())
         Dim order = s.Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
         Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
