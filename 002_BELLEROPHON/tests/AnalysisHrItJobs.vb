@@ -72,16 +72,7 @@ Public MustInherit Class AnalysisHrItSteps
             Next
         End If
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
-            s.Boxes.Run(Sub() Invoke(c, "OnDropDown", EventArgs.Empty))
-            c.SelectedIndex = -1
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name, dropDown:=True)
         f.cboxCustType.SelectedItem = type
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
         Return CInt(found().Fields(0).Value)

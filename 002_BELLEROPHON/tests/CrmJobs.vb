@@ -80,15 +80,7 @@ Public Class CrmJobs
         Dim page = s.Open("C.R.M", "CRM Customers")
         Assert.Equal("CRM Customers", page.Text)
         Dim f = Session.Find(Of frmCusts)(page)
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtAccNo.Text = accountNo
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle}
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name, accountNo:=accountNo)
         f.cboxCustType.SelectedItem = type
         s.Boxes.Run(Sub() f.btnSave.PerformClick())
         Return f

@@ -676,15 +676,7 @@ Public Class FinanceJobs
             Next
         End If
         Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = postCode : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
-            c.SelectedIndex = -1
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name, postCode:=postCode)
         f.cboxCustType.SelectedItem = "Trade"
         s.Boxes.Run(Sub() f.btnSave.PerformClick())
         Return f

@@ -249,14 +249,7 @@ Public Class HelpdeskJobs
             p.Dispose()
         Next
         Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = address : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name, address)
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.btnSave.PerformClick())
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))

@@ -128,15 +128,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."},
                      s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.btnAddNew, {EventArgs.Empty})))
         Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
-            c.SelectedIndex = -1
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name)
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
         customer = CInt(Rows("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", name).Single())
     End Sub

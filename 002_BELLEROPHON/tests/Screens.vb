@@ -61,4 +61,21 @@ Public Module Screens
                       "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
                      s.Boxes.Said.Skip(n))
     End Sub
+
+    ' Customers > New: a customer keyed as a user keys one (the account number where one is given,
+    ' each list at its first entry, the lists first opened where dropDown says so), not yet saved.
+    <Extension>
+    Public Sub KeyCustomer(ByVal s As Session, ByVal f As frmCusts, ByVal name As String, Optional ByVal address As String = "1 High St", Optional ByVal postCode As String = "AB1 2CD", Optional ByVal accountNo As String = Nothing, Optional ByVal dropDown As Boolean = False)
+        s.Boxes.Run(Sub() f.btnNew.PerformClick())
+        f.txtCustName.Text = name
+        If accountNo IsNot Nothing Then f.txtAccNo.Text = accountNo
+        f.txtCreditLimit.Text = "1000"
+        f.txtAdd1.Text = address : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
+        f.txtPostCode.Text = postCode : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
+        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
+            If dropDown Then s.Boxes.Run(Sub() Session.Invoke(c, "OnDropDown", EventArgs.Empty))
+            c.SelectedIndex = -1
+            c.SelectedIndex = 0
+        Next
+    End Sub
 End Module
