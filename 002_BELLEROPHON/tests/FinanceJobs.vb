@@ -742,21 +742,7 @@ Public Class FinanceJobs
     ' each typed and the box left, undrilled. Gives the order screen.
     Private Function KeyOrder(ByVal customer As String, ByVal custRef As String, Optional ByVal linkOrder As Integer = 0, Optional ByVal more As String() = Nothing) As frmSalesNew
         EnterSelling()
-        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
-        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
-        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
-        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
-        f.txtCustRefNo.Text = customer
-        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
-        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
-        f.txtCustRefDel.Text = customer
-        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
-        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Dim f = s.StartOrder(customer)
         For Each b In {f.btnLUSalesPerson, f.btnLUDefRange, f.btnLULevel1, f.btnLULevel2, f.btnLULevel3, f.btnLULevel4, f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
             s.Picking(Sub() b.PerformClick())
         Next
@@ -769,12 +755,7 @@ Public Class FinanceJobs
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
         Dim items = {"BASE600", "2", "WALL500", "1"}.Concat(If(more, {})).ToArray()
         For i = 0 To items.Length - 1 Step 2
-            ' (the code typed, the box left: the item is looked up in the order's range and colour)
-            f.txtItem.Text = items(i)
-            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
-            f.txtQty.Text = items(i + 1)
-            f.cboxItemHanding.SelectedItem = "U"
-            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+            s.KeyLine(f, items(i), items(i + 1))
         Next
         Return f
     End Function

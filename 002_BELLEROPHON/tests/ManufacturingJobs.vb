@@ -260,21 +260,7 @@ Public Class ManufacturingJobs
     ' the order status "..." (Live Order) on the route's day. Gives the order's number.
     Private Function KeyLiveOrder(ByVal custRef As String, ByVal schedule As String, ByVal ParamArray lines() As String) As Integer
         EnterSelling()
-        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
-        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
-        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
-        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
-        f.txtCustRefNo.Text = "Acme Kitchens"
-        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
-        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
-        f.txtCustRefDel.Text = "Acme Kitchens"
-        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
-        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Dim f = s.StartOrder("Acme Kitchens")
         s.Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
         s.Picking(Sub() f.btnLUDefRange.PerformClick(), "")
         s.Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
@@ -288,11 +274,7 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
         For i = 0 To lines.Length - 1 Step 2
-            f.txtItem.Text = lines(i)
-            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
-            f.txtQty.Text = lines(i + 1)
-            f.cboxItemHanding.SelectedItem = "U"
-            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+            s.KeyLine(f, lines(i), lines(i + 1))
         Next
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
         Assert.Empty(s.Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))

@@ -1,11 +1,9 @@
-Imports System.Runtime.CompilerServices
-
 ' Screens the job tests of several classes work alike, each worked as a user works it.
 Public Module Screens
     ' Manage Routes > Add Route: a route named, with the way points AB1 2CD and AB2 3EF (a new route
     ' is for every order type), saved. The post codes' grid references come with the post code
     ' list: no screen enters them.
-    <Extension>
+    <Runtime.CompilerServices.Extension>
     Public Sub KeyRoute(ByVal s As Session, ByVal name As String)
         If CInt(s.Sql("SELECT COUNT(*) FROM s3UKPOST WHERE PCD = ?", "AB1 2CD").Fields(0).Value) = 0 Then
             s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
@@ -29,7 +27,7 @@ Public Module Screens
     ' (KeyRoute); Route Schedules schedules it weekly on that day's weekday for that one week; Add
     ' Van adds a van of 100 units (of a van size the program ships); Assign Vans puts the van on the
     ' scheduled route.
-    <Extension>
+    <Runtime.CompilerServices.Extension>
     Public Sub EnterRoute(ByVal s As Session, ByVal name As String, ByVal day As Date)
         Dim n = s.Boxes.Said.Count
         s.KeyRoute(name)
@@ -64,7 +62,7 @@ Public Module Screens
 
     ' Customers > New: a customer keyed as a user keys one (the account number where one is given,
     ' each list at its first entry, the lists first opened where dropDown says so), not yet saved.
-    <Extension>
+    <Runtime.CompilerServices.Extension>
     Public Sub KeyCustomer(ByVal s As Session, ByVal f As frmCusts, ByVal name As String, Optional ByVal address As String = "1 High St", Optional ByVal postCode As String = "AB1 2CD", Optional ByVal accountNo As String = Nothing, Optional ByVal dropDown As Boolean = False)
         s.Boxes.Run(Sub() f.btnNew.PerformClick())
         f.txtCustName.Text = name
@@ -77,5 +75,38 @@ Public Module Screens
             c.SelectedIndex = -1
             c.SelectedIndex = 0
         Next
+    End Sub
+
+    ' Sales Orders > New Order > Start New: the customer found by its reference and used for the
+    ' invoice and the delivery. Gives the order screen, on its Order Info tab.
+    <Runtime.CompilerServices.Extension>
+    Public Function StartOrder(ByVal s As Session, ByVal customer As String) As frmSalesNew
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
+        f.txtCustRefNo.Text = customer
+        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
+        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
+        f.txtCustRefDel.Text = customer
+        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
+        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
+        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Return f
+    End Function
+
+    ' An order line as a user keys it: the code typed and the box left (the item is looked up in the
+    ' order's range and colour), the quantity, handing U, Add Item.
+    <Runtime.CompilerServices.Extension>
+    Public Sub KeyLine(ByVal s As Session, ByVal f As frmSalesNew, ByVal code As String, ByVal qty As String)
+        f.txtItem.Text = code
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+        f.txtQty.Text = qty
+        f.cboxItemHanding.SelectedItem = "U"
+        s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
     End Sub
 End Module
