@@ -14,46 +14,46 @@ Public Class CrmJobs
         Me.s = s
         If seeded Is s.Main Then Return
         seeded = s.Main
-        Dim m = SysMenu()
-        Dim types = Screen(Of frmCustTypes)(m, m.bbiDivisions)
+        Dim m = s.SysMenu()
+        Dim types = s.Screen(Of frmCustTypes)(m, m.bbiDivisions)
         types.txtDivName.Text = "Retail" : types.txtDivCode.Text = "RT"
-        s.Boxes.Run(Sub() Click(types.btnAddNewDiv))
+        s.Boxes.Run(Sub() Session.Click(types.btnAddNewDiv))
         For Each t In {({"End User", "EU"}), ({"Trade", "TR"})}
             types.txtCustName.Text = t(0) : types.txtCustCode.Text = t(1) : types.cboxCustDivision.SelectedItem = "Retail"
-            s.Boxes.Run(Sub() Click(types.btnAddNewCust))
+            s.Boxes.Run(Sub() Session.Click(types.btnAddNewCust))
         Next
-        Dim outlets = Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        Dim outlets = s.Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
         outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "SHOP" : outlets.txtOutletName.Text = "Shop" : outlets.txtCredLimit.Text = "500"
         outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "End User" : outlets.cboxDivision.Text = "Retail"
         outlets.txtAdd1.Text = "1 Market St" : outlets.txtTelNo.Text = "0123"
-        s.Boxes.Run(Sub() Click(outlets.btnAddNew))
-        Dim lookups = Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        s.Boxes.Run(Sub() Session.Click(outlets.btnAddNew))
+        Dim lookups = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
         For Each row In {({"Credit Codes", "cCODE", "30D", "cTERMS", "30 days"}), ({"Manager Codes", "mSTAFFCODE", "AB", Nothing, Nothing})}
             lookups.GridViewTables.FocusedRowHandle = Enumerable.Range(0, lookups.GridViewTables.RowCount).Single(Function(i) CStr(lookups.GridViewTables.GetRowCellValue(i, "Table")) = row(0))
-            s.Boxes.Run(Sub() Click(lookups.btnAddNew))
+            s.Boxes.Run(Sub() Session.Click(lookups.btnAddNew))
             lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
             If row(3) IsNot Nothing Then lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(3), row(4))
-            s.Boxes.Run(Sub() Click(lookups.btnSaveNew))
+            s.Boxes.Run(Sub() Session.Click(lookups.btnSaveNew))
         Next
-        Dim staff = Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        Dim staff = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
         s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
         Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
         roles.txtCustRole.Text = "Account Manager"
         roles.comboStaff.SelectedItem = "System Administrator"
         roles.comboEscStaff.SelectedItem = "System Administrator"
         roles.comboType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() Click(roles.bttnAddRole))
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
         s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
         Dim task = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
         task.lsbTaskType.SelectedItem = "Customer"
-        s.Boxes.Run(Sub() Click(task.lsbTaskType))
+        s.Boxes.Run(Sub() Session.Click(task.lsbTaskType))
         task.lsbRoles.SelectedItem = "Account Manager"
         task.txtTaskName.Text = "Call back"
         task.txtTimeConstraint.Text = "3"
         task.txtTaskDesc.Text = "Ring the customer"
         task.ComboBoxEdit1.SelectedItem = "1 Day"
         task.txtStartDelay.Text = "0"
-        s.Boxes.Run(Sub() Click(task.SimpleButton3))
+        s.Boxes.Run(Sub() Session.Click(task.SimpleButton3))
         Dim maint As New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = m, .TopLevel = False, .Dock = DockStyle.Fill, .Visible = True}
         Dim page As New DevExpress.XtraTab.XtraTabPage With {.Text = m.bbiSalesOrdMaint.Caption}
         page.Controls.Add(maint)
@@ -62,36 +62,9 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() maint.FormStart())
         Dim level = maint.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(l) l.lblType.Text = "Type")
         level.txtName.Text = "Kitchens"
-        s.Boxes.Run(Sub() Click(level.btnAdd))
+        s.Boxes.Run(Sub() Session.Click(level.btnAdd))
         page.Dispose()
     End Sub
-
-    ' Opens System Options afresh from the application menu.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-    End Function
-
-    ' Clicks a System Options button and returns the screen of type T it opened.
-    Private Function Screen(Of T As Control)(ByVal m As mySysMenu, ByVal item As DevExpress.XtraBars.BarItem) As T
-        s.Boxes.Run(Sub() item.PerformClick())
-        Return Session.Find(Of T)(m.xtcSystem.SelectedTabPage)
-    End Function
-
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
 
     ' Opens a combo's list as a user does (some lists are filled then).
     Private Shared Sub DropDown(ByVal c As ComboBox)
@@ -107,15 +80,7 @@ Public Class CrmJobs
         Dim page = s.Open("C.R.M", "CRM Customers")
         Assert.Equal("CRM Customers", page.Text)
         Dim f = Session.Find(Of frmCusts)(page)
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtAccNo.Text = accountNo
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle}
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name, accountNo:=accountNo)
         f.cboxCustType.SelectedItem = type
         s.Boxes.Run(Sub() f.btnSave.PerformClick())
         Return f
@@ -126,10 +91,10 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         Dim f = NewCustomer("Acme Ltd", "End User")
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Boxes.Said.Skip(n))
-        Dim rs = Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
+        Dim rs = s.Sql("SELECT SYSID, CUSTOMERNO, COUNTRYCODE FROM s3CUSTOMER WHERE NAME = ?", "Acme Ltd")
         Assert.Equal(CStr(rs.Fields("CUSTOMERNO").Value), f.txtCustNo.Text)
-        Assert.Equal("UK", CStr(Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
-        Assert.Equal(2, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
+        Assert.Equal("UK", CStr(s.Sql("SELECT cCODE FROM s3COUNTRYCODES WHERE SYSID = ?", rs.Fields("COUNTRYCODE").Value).Fields("cCODE").Value))
+        Assert.Equal(2, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMERADDRESSES WHERE CUSTOMERID = ?", rs.Fields("SYSID").Value).Fields("n").Value))
         f.txtFind.Text = "Acme"
         s.Boxes.Run(Sub() f.btnFind.PerformClick())
         Assert.Equal("Acme Ltd", f.lviewCustNames.Items.Cast(Of ListViewItem)().Single().SubItems(2).Text)
@@ -142,7 +107,7 @@ Public Class CrmJobs
         Dim n = s.Boxes.Said.Count
         NewCustomer("Second Co", "Trade", "ACC1")
         Assert.Equal({"The Account No you have entered already exists. Please enter another one."}, s.Boxes.Said.Skip(n))
-        Assert.Equal(0, CInt(Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
+        Assert.Equal(0, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
     End Sub
 
     ' The discounts page is shut for End User customers and open for the others.
@@ -160,7 +125,7 @@ Public Class CrmJobs
         f.cboxOrdType.SelectedIndex = 0
         s.Boxes.Run(Sub() f.btnAddDisc.PerformClick())
         Assert.Equal(1, f.lviewDiscounts.Items.Count)
-        Assert.Equal(10.0, CDbl(Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
+        Assert.Equal(10.0, CDbl(s.Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
     End Sub
 
     ' Assign Role on the customer (its Roles page): the Account Manager role, to the System
@@ -216,7 +181,7 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() a.Button2.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("You have assigned the task CALL BACK to SYSTEM ADMINISTRATOR for customer TASK CO", a.TextEdit2.Text)
-        Assert.Equal("Open", Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
+        Assert.Equal("Open", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields("sStatus").Value)
 
         f.tcCustomers.SelectedTab = f.tpCustDetails
         s.Boxes.Run(Sub() f.btnCalender.PerformClick())
@@ -248,7 +213,7 @@ Public Class CrmJobs
         Dim f = NewCustomer("Done Co", "Trade")
         AssignRole(f)
         AssignTask(f)
-        Dim task = CInt(Sql("SELECT sysTaskAssign FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields(0).Value)
+        Dim task = CInt(s.Sql("SELECT sysTaskAssign FROM agTASKASSIGN WHERE iCustID = ?", CInt(f.lblSYSID.Text)).Fields(0).Value)
         s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
         Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
         Assert.Equal(1, v.GridView1.RowCount)
@@ -257,8 +222,8 @@ Public Class CrmJobs
         Assert.Equal("Call back", v.txtTaskName.Text)
         s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
         Assert.Equal("There are no tasks linked to this task.", s.Boxes.Said.Last())
-        Assert.Equal("Closed", Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", task).Fields("sStatus").Value)
-        Assert.Equal("Closed", Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", task).Fields("Status").Value)
+        Assert.Equal("Closed", s.Sql("SELECT sStatus FROM agTASKASSIGN WHERE sysTaskAssign = ?", task).Fields("sStatus").Value)
+        Assert.Equal("Closed", s.Sql("SELECT Status FROM agALERTS WHERE sysTaskAssign = ?", task).Fields("Status").Value)
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
@@ -310,10 +275,10 @@ Public Class CrmJobs
         f.ListBoxControl2.SelectedItem = "Call back"
         Assert.Empty(s.Saying(Sub() f.SimpleButton3.PerformClick()))
         Assert.Equal("The trigger NEWTRADES3CUSTOMER has now been created. On the INSERT command for the table S3CUSTOMER for type TRADE", f.LabelControl13.Text)
-        Dim eventId = Function() CInt(Sql("SELECT sysEventID FROM agEvents WHERE sEventName = ?", "New trade customer").Fields(0).Value)
+        Dim eventId = Function() CInt(s.Sql("SELECT sysEventID FROM agEvents WHERE sEventName = ?", "New trade customer").Fields(0).Value)
         Dim first = eventId()
-        Assert.Equal("Call back", CStr(Sql("SELECT a.sTaskName FROM agTaskEvents e JOIN agTaskAdmin a ON a.sysTaskAdmin = e.sysTaskID WHERE e.sysEventID = ?", first).Fields(0).Value))
-        Dim actions = Function(c As frmCusts) Sql("SELECT ieventID FROM agEventAction WHERE iCustID = ?", CInt(c.lblSYSID.Text))
+        Assert.Equal("Call back", CStr(s.Sql("SELECT a.sTaskName FROM agTaskEvents e JOIN agTaskAdmin a ON a.sysTaskAdmin = e.sysTaskID WHERE e.sysEventID = ?", first).Fields(0).Value))
+        Dim actions = Function(c As frmCusts) s.Sql("SELECT ieventID FROM agEventAction WHERE iCustID = ?", CInt(c.lblSYSID.Text))
         Assert.Equal(first, CInt(actions(NewCustomer("Event Co", "Trade")).Fields(0).Value))
 
         f = Events()

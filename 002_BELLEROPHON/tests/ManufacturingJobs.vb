@@ -50,7 +50,7 @@ Public Class ManufacturingJobs
         Bom("TU500", "SH500", 3)
         deliveryDay = Today.AddDays(28)
         EnterSelling()
-        EnterRoute("Granite", deliveryDay)
+        s.EnterRoute("Granite", deliveryDay)
         For Each o In {({"LEG-1", "NORMAL", "BU600", "2"}), ({"LEG-2", "SERVICE", "BU600", "2"}), ({"LEG-3", "NORMAL", "BU600", "2"}), ({"LEG-4", "NORMAL", "TU500", "1"})}
             orders(o(0)) = KeyLiveOrder(o(0), o(1), o(2), o(3))
         Next
@@ -76,7 +76,7 @@ Public Class ManufacturingJobs
             s.Boxes.Run(Sub() m.BtnAmendMac.PerformClick())
             focus()
             For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}, New With {.Button = m.BtnAddPart, .Code = "3"}}
-                WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                s.WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
                                                 Sub(d)
                                                     d.cboxType.SelectedValue = type.Code
                                                     d.BtnAdd.PerformClick()
@@ -116,8 +116,8 @@ Public Class ManufacturingJobs
     ' customer type the first user ships with), and the credit and manager codes the lists offer,
     ' reference data no screen enters.
     Private Sub NewCustomer(ByVal name As String)
-        Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
-        Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
+        s.Sql("INSERT INTO s3CUSTOMERCREDIT (SYSID, cCODE, cTERMS) VALUES (?, ?, ?)", 900302, "30D", "30 days")
+        s.Sql("INSERT INTO s3MANAGERCODES (SYSID, mSTAFFCODE) VALUES (?, ?)", 900303, "AB")
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
@@ -128,15 +128,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Please remember to add this outlet as a customer and make the 'Outlet No' and 'Customer No' the same so they link together."},
                      s.Saying(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.btnAddNew, {EventArgs.Empty})))
         Dim f = Session.Find(Of frmCusts)(s.OpenBehindGate("Finance", "Customers"))
-        s.Boxes.Run(Sub() f.btnNew.PerformClick())
-        f.txtCustName.Text = name
-        f.txtCreditLimit.Text = "1000"
-        f.txtAdd1.Text = "1 High St" : f.txtAdd2.Text = "Town" : f.txtAdd3.Text = "County" : f.txtAdd4.Text = "Region"
-        f.txtPostCode.Text = "AB1 2CD" : f.txtTelno.Text = "0123456" : f.txtContactF.Text = "Ann" : f.txtContactS.Text = "Smith"
-        For Each c In {f.cboxCredCode, f.cboxStatus, f.cboxOutlet, f.cboxManagerCode, f.cboxTitle, f.cboxCustType}
-            c.SelectedIndex = -1
-            c.SelectedIndex = 0
-        Next
+        s.KeyCustomer(f, name)
         Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() f.btnSave.PerformClick()))
         customer = CInt(Rows("SELECT SYSID FROM s3CUSTOMER WHERE NAME = ?", name).Single())
     End Sub
@@ -155,34 +147,34 @@ Public Class ManufacturingJobs
                      Optional ByVal material As String = "STANDARD", Optional ByVal colour As String = "Gloss White", Optional ByVal route As String = Nothing, Optional ByVal madeIn As Boolean = True)
         Dim f = StockRecords()
         f.tbNewItem.Text = code
-        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(code, f.lProductCode.Text)
         ids(code) = CInt(Rows("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code).Single())
         Dim edit = Sub(box As Label, value As String)
-                       Reveal(box)
-                       s.Boxes.Run(Sub() Invoke(box, "OnClick", EventArgs.Empty))
+                       Session.Reveal(box)
+                       s.Boxes.Run(Sub() Session.Invoke(box, "OnClick", EventArgs.Empty))
                        f.EditBox.Text = value
-                       s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+                       s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
                    End Sub
         edit(f.lShortDesc, shortDesc)
         edit(f.lLongDesc, desc)
-        Reveal(f.lStockType)
-        Assert.Empty(PickingRow(type, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
-        Reveal(f.chkboxMadeIn)
-        If madeIn Then s.Boxes.Run(Sub() Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
+        Session.Reveal(f.lStockType)
+        Assert.Empty(s.PickingRow(type, Sub() Session.Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Session.Reveal(f.chkboxMadeIn)
+        If madeIn Then s.Boxes.Run(Sub() Session.Invoke(f.chkboxMadeIn, "OnClick", EventArgs.Empty))
         If x = 0 Then Return
         For Each size In {New With {.Box = f.lXd, .Value = x}, New With {.Box = f.lyd, .Value = y}, New With {.Box = f.lzd, .Value = z}}
             edit(size.Box, size.Value.ToString)
         Next
-        Reveal(f.lMatType)
-        Assert.Empty(PickingRow(material, Sub() Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
-        If colour IsNot Nothing Then Assert.Empty(PickingRow(colour, Sub() Click(f.btAddColourSelection)))
+        Session.Reveal(f.lMatType)
+        Assert.Empty(s.PickingRow(material, Sub() Session.Invoke(f.lMatType, "OnClick", EventArgs.Empty)))
+        If colour IsNot Nothing Then Assert.Empty(s.PickingRow(colour, Sub() s.Clicking(f.btAddColourSelection)))
         If route Is Nothing Then Return
-        Reveal(f.lvRouteChoices)
+        Session.Reveal(f.lvRouteChoices)
         f.lvRouteChoices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = route).Checked = True
-        Assert.Empty(Click(f.btnAddChkChoices))
+        Assert.Empty(s.Clicking(f.btnAddChkChoices))
     End Sub
 
     ' A part added to a unit's bill of materials in Stock Records (its BOM tab: the part's code, the
@@ -190,14 +182,14 @@ Public Class ManufacturingJobs
     Private Sub Bom(ByVal unit As String, ByVal part As String, ByVal qty As Integer)
         Dim f = StockRecords()
         f.tbCode.Text = unit
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(unit, f.lProductCode.Text)
-        Reveal(f.tbAddCode)
+        Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = part
         f.tbQTY.Text = qty.ToString
-        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedIndex = 0
-        Assert.Empty(Click(f.btAddSubFromCode))
+        Assert.Empty(s.Clicking(f.btAddSubFromCode))
     End Sub
 
     ' Stock Records in edit mode (opened once, then kept).
@@ -205,50 +197,9 @@ Public Class ManufacturingJobs
         Dim page = s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().FirstOrDefault(Function(p) p.Text = "Stock Records")
         If page IsNot Nothing Then Return Session.Find(Of frmStockRecords)(page)
         Dim f = Session.Find(Of frmStockRecords)(Open("Stock Records", group:="Stock & M.R.P"))
-        Assert.Empty(Click(f.btEdit))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.chkUnpublish.Checked = True   ' (the search finds unpublished items too)
         Return f
-    End Function
-
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Private Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
-
-    ' Clicks a button as a user does, once it is in view.
-    Private Function Click(ByVal b As Button) As List(Of String)
-        Reveal(b)
-        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return s.Saying(Sub() b.PerformClick())
-    End Function
-
-    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
-    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
-    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                       item.Checked = item.Text = text
-                                   Next
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
     End Function
 
     ' What selling needs, once: the order levels 2 and 4 to 7 (Sales Order Maint., behind the beta
@@ -262,10 +213,10 @@ Public Class ManufacturingJobs
         If selling Then Return
         selling = True
         For Each level In {"2", "4", "5", "6", "7"}
-            Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
+            s.Sql("INSERT INTO s3ORDERTYPELEVEL" & level & " (SYSID, lDESC) VALUES (?, ?)", 1, If(level = "4", "INVOICE", "STANDARD"))
         Next
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
-        Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
+        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB1 2CD", "394000", "806000", "Aberdeen")
+        s.Sql("INSERT INTO s3UKPOST (PCD, GRE, GRN, TWN) VALUES (?, ?, ?, ?)", "AB2 3EF", "395000", "807000", "Aberdeen")
         s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
         Dim m = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
         s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
@@ -280,49 +231,24 @@ Public Class ManufacturingJobs
         Next
         Dim r = Session.Find(Of frmRanges)(Open("Ranges", group:="Stock & M.R.P"))
         r.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
-        Picking(Sub() r.btLUColours.PerformClick(), "White")
+        s.Picking(Sub() r.btLUColours.PerformClick(), "White")
         Assert.Equal({"Add the Colour to the Range?", "The Colour was Added successfully."}, s.Saying(Sub() r.btAddColour.PerformClick()))
         Dim f = StockRecords()
         For Each unit In {"BU600", "TU500"}
             f.tbCode.Text = unit
-            Assert.Empty(Click(f.bCodeSearch))
-            Reveal(f.cPub)
-            s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
-            Assert.Empty(PickingRow("Gloss White", Sub() Click(f.btAddColourSelection)))
-            Assert.Empty(PickingRow("Classic", Sub() Click(f.btAddRange)))
-            Reveal(f.lvRanges)
+            Assert.Empty(s.Clicking(f.bCodeSearch))
+            Session.Reveal(f.cPub)
+            s.Boxes.Run(Sub() Session.Invoke(f.cPub, "OnClick", EventArgs.Empty))
+            Assert.Empty(s.PickingRow("Gloss White", Sub() s.Clicking(f.btAddColourSelection)))
+            Assert.Empty(s.PickingRow("Classic", Sub() s.Clicking(f.btAddRange)))
+            Session.Reveal(f.lvRanges)
             f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Classic").Selected = True
-            Reveal(f.lLpInR)
-            s.Boxes.Run(Sub() Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
+            Session.Reveal(f.lLpInR)
+            s.Boxes.Run(Sub() Session.Invoke(f.lLpInR, "OnClick", EventArgs.Empty))
             f.EditBox.Text = "100"
-            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
     End Sub
-
-    ' Runs a step that opens the program's list pickers one after another, and in each takes the
-    ' row of the next text given (OK); gives what the boxes said meanwhile.
-    Private Function Picking(ByVal stepToRun As Action, ParamArray rows() As String) As List(Of String)
-        Dim picked As New List(Of frmPicker)
-        Dim t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible AndAlso Not picked.Contains(x)).ToList()
-                                   Dim text = If(picked.Count < rows.Length, rows(picked.Count), "")
-                                   picked.Add(d)
-                                   If text <> "" Then
-                                       For Each item As ListViewItem In d.lvPicker.Items
-                                           item.Selected = item.Text = text
-                                       Next
-                                   End If
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
 
     ' The fixture's route day, and its orders' numbers by their customer's reference.
     Private Shared deliveryDay As Date
@@ -334,97 +260,32 @@ Public Class ManufacturingJobs
     ' the order status "..." (Live Order) on the route's day. Gives the order's number.
     Private Function KeyLiveOrder(ByVal custRef As String, ByVal schedule As String, ByVal ParamArray lines() As String) As Integer
         EnterSelling()
-        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
-        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
-        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrders)   ' (the tab may be open from before)
-        s.Boxes.Run(Sub() f.btnStartNew.PerformClick())
-        f.txtCustRefNo.Text = "Acme Kitchens"
-        s.Boxes.Run(Sub() f.btnCustRefSearch.PerformClick())
-        f.lviewCustDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseCustDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpDelivery)
-        f.txtCustRefDel.Text = "Acme Kitchens"
-        s.Boxes.Run(Sub() f.btnCustRefSearchDel.PerformClick())
-        f.lviewDelDetails.Items.Cast(Of ListViewItem)().Single().Selected = True
-        s.Boxes.Run(Sub() f.btnUseDelDetails.PerformClick())
-        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
-        Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
-        Picking(Sub() f.btnLUDefRange.PerformClick(), "")
-        Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
-        Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
-        Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
-        Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
+        Dim f = s.StartOrder("Acme Kitchens")
+        s.Picking(Sub() f.btnLUSalesPerson.PerformClick(), "")
+        s.Picking(Sub() f.btnLUDefRange.PerformClick(), "")
+        s.Picking(Sub() f.btnLULevel1.PerformClick(), "KITCHEN")
+        s.Picking(Sub() f.btnLULevel2.PerformClick(), "STANDARD")
+        s.Picking(Sub() f.btnLULevel3.PerformClick(), schedule)
+        s.Picking(Sub() f.btnLULevel4.PerformClick(), "INVOICE")
         For Each b In {f.btnLUlevel5, f.btnLULevel6, f.btnLULevel7}
-            Picking(Sub() b.PerformClick(), "STANDARD")
+            s.Picking(Sub() b.PerformClick(), "STANDARD")
         Next
         f.txtCustRef.Text = custRef
         s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderDetails)
         For i = 0 To lines.Length - 1 Step 2
-            f.txtItem.Text = lines(i)
-            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
-            f.txtQty.Text = lines(i + 1)
-            f.cboxItemHanding.SelectedItem = "U"
-            s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
+            s.KeyLine(f, lines(i), lines(i + 1))
         Next
         s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
-        Assert.Empty(Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
+        Assert.Empty(s.Picking(Sub() f.btnLUOrderStatus.PerformClick(), "Live Order", deliveryDay.ToString("dddd dd MMMM yyyy")))
         Assert.Equal("Live Order", f.txtOrdStatus.Text)
         Return CInt(f.lblORDERNO.Text.Substring(2))
     End Function
 
-    ' A route through the post code AB1 2CD with a van on the day given, as a user keys it: Manage
-    ' Routes > Add Route names it with the way points AB1 2CD and AB2 3EF; Route Schedules schedules
-    ' it weekly on that day's weekday for that one week; Add Van adds a van of 100 units; Assign Vans
-    ' puts the van on the scheduled route.
-    Private Sub EnterRoute(ByVal name As String, ByVal day As Date)
-        Dim n = s.Boxes.Said.Count
-        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddRoute.PerformClick())
-        Dim r = Session.Find(Of frmDispAddRoute)(m.xtcManageRoutes.SelectedTabPage)
-        r.txtRouteName.Text = name
-        r.txtRouteDesc.Text = "Aberdeen"
-        r.cbEnabled.Checked = True
-        For Each p In {"AB1 2CD", "AB2 3EF"}
-            r.txtWayCode.Text = p
-            r.txtWayPointDist.Text = "10"
-            s.Boxes.Run(Sub() r.btnAddPoint.PerformClick())
-        Next
-        s.Boxes.Run(Sub() r.btnSaveRoute.PerformClick())
-        Dim sched = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
-        s.Boxes.Run(Sub() sched.btnRefreshRoutes.PerformClick())   ' (the tab may be open from before)
-        sched.lviewRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True
-        sched.rbWeekly.Checked = True
-        sched.dtpStartDate.Value = day
-        sched.dtpEndDate.Value = day.AddDays(6)
-        DirectCast(sched.Controls.Find("chkbox" & day.DayOfWeek.ToString().Substring(0, 3), True).Single(), CheckBox).Checked = True
-        s.Boxes.Run(Sub() sched.btnSaveSched.PerformClick())
-        m = Session.Find(Of frmDispManageRoutes)(s.OpenBehindGate("Dispatch", "Manage Routes"))
-        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
-        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
-        v.txtVanName.Text = name & " van"
-        v.cboxVanSize.SelectedIndex = 0
-        v.txtVanDistance.Text = "100"
-        v.txtVanCapacity.Text = "100"
-        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
-        s.Boxes.Run(Sub() m.bbiAssignVans.PerformClick())
-        Dim a = Session.Find(Of frmDispAssignVan)(m.xtcManageRoutes.SelectedTabPage)
-        a.dtpTo.Value = day
-        s.Boxes.Run(Sub() a.btnRefreshVans.PerformClick())
-        s.Boxes.Run(Sub() a.btnRefreshSchedRoutes.PerformClick())
-        s.Boxes.Run(Sub() a.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name & " van").Selected = True)
-        s.Boxes.Run(Sub() a.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = name).Selected = True)
-        s.Boxes.Run(Sub() a.btnAssignVan.PerformClick())
-        Assert.Equal({"Are you sure you want to Save this Route?", "The Route has been Saved.", "Save this Route Schedule?", "The Route Schedule has been Saved.",
-                      "Save the Van Details?", "The Van details have been Saved.", "Assign Van '" & name & " van' to the 1 Selected Scheduled Routes?", "The Van was Assigned to the Selected Routes."},
-                     s.Boxes.Said.Skip(n))
-    End Sub
-
     ' Machine Management's pop-up (its Add Group or Add Machine button given) adds a group or a
     ' machine of a group.
     Private Sub AddInPopUp(ByVal button As DevExpress.XtraEditors.SimpleButton, ByVal name As String, ByVal group As String)
-        WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
+        s.WithDialog(Of frmMachineGroupPopUp)(Sub() button.PerformClick(),
                                             Sub(d)
                                                 d.TxtGroup.Text = name
                                                 If group IsNot Nothing Then d.GroupDropdown.SelectedItem = group
@@ -462,16 +323,8 @@ Public Class ManufacturingJobs
         Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
     End Function
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
     Private Function Rows(ByVal text As String, ParamArray values() As Object) As List(Of String)
-        Dim rs = Sql(text, values)
+        Dim rs = s.Sql(text, values)
         Dim l As New List(Of String)
         While Not rs.EOF
             l.Add(String.Join("|", Enumerable.Range(0, rs.Fields.Count).Select(Function(i) Convert.ToString(rs.Fields(i).Value).Trim())))
@@ -492,25 +345,6 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() click.Invoke(s.Main.nbcMain, {link}))
         Return s.Main.xtcMain.SelectedTabPage
     End Function
-
-    ' Runs a step that opens a dialog of type T, and works the dialog as a user does once it shows.
-    Private Sub WithDialog(Of T As Form)(ByVal stepToRun As Action, ByVal work As Action(Of T))
-        Dim done = False
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing OrElse done Then Return
-                                   done = True
-                                   work(f)
-                               End Sub
-        timer.Start()
-        Try
-            s.Boxes.Run(stepToRun)
-        Finally
-            timer.Stop()
-        End Try
-        Assert.True(done, GetType(T).Name & " did not show")
-    End Sub
 
     ' A user's click on a grid's tick box, in the row and column given.
     Private Sub TickCell(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal row As Integer, ByVal column As String)
@@ -543,7 +377,7 @@ Public Class ManufacturingJobs
         Assert.Equal(machines + 2, f.GVMachines.RowCount)
         Dim machine = f.GVMachines.GetFocusedRowCellValue("sSYSMACHINES")
         Dim types = Rows("SELECT sPRODUCTID FROM agMACHINEPRODUCTTYPES WHERE sMACHINEID = ?", machine).Count
-        WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
+        s.WithDialog(Of frmMachinesPopUp)(Sub() f.BtnAddProd.PerformClick(),
                                         Sub(d)
                                             d.cboxType.SelectedValue = "1"
                                             d.BtnAdd.PerformClick()
@@ -690,7 +524,7 @@ Public Class ManufacturingJobs
     Public Sub MissingPartsListsTheWeeksMissingParts()
         ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
         ' this minute only once the minute has passed)
-        Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
         Assert.Equal(1, f.lvMissing.Items.Count)
@@ -755,12 +589,12 @@ Public Class ManufacturingJobs
         Item("DU600", "Dresser unit 600", "Dresser unit 600", "Units", 600, 720, 560, colour:=Nothing)
         Bom("DU600", "EP720", 1)
         Bom("DU600", "DF500", 2)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900541, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-5", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900541, 900541, oak, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900541, 900541, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900542, 900541, Id("P720VA"), 3, oak)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900543, 900541, Id("DU600"), 1, oak)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -789,11 +623,11 @@ Public Class ManufacturingJobs
         Item("MU720", "Mullion 720", "Mullion 720", "Units", 720, 40, material:="MULLION", colour:=Nothing)
         Item("GU500", "Glazed unit 500", "Glazed unit 500", "Units", 500, 720, colour:=Nothing)
         Bom("GU500", "MU720", 1)
-        Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             900741, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 2, "LEG-7", "False")
-        Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
-        Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
-        Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900741, 900741, ash, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900741, 900741, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900742, 900741, Id("GU500"), 2, ash)
         Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.cboxOrdType.SelectedItem = "INTERNAL")
@@ -812,8 +646,8 @@ Public Class ManufacturingJobs
         ' the unit's colour White, added in Stock Records; its level's code is what the label scans
         Dim sr = StockRecords()
         sr.tbCode.Text = "BU600"
-        Assert.Empty(Click(sr.bCodeSearch))
-        Assert.Empty(PickingRow("Gloss White", Sub() Click(sr.btAddColourSelection)))
+        Assert.Empty(s.Clicking(sr.bCodeSearch))
+        Assert.Empty(s.PickingRow("Gloss White", Sub() s.Clicking(sr.btAddColourSelection)))
         Dim level = Rows("SELECT l.SYSID FROM s3STOCKLEVELS l JOIN s3STOCKCOLOURS c ON c.SYSID = l.sCOLOURID WHERE l.sSTOCKID = ? AND c.sCOLOURID = ?", Id("BU600"), white).Single()
         Dim f = Session.Find(Of frmLabels)(Open("Multi Labels"))
         Dim scan = Sub(text As String)

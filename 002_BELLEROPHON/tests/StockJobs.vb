@@ -13,44 +13,6 @@ Public Class StockJobs
         Me.s = s
     End Sub
 
-    Private Function Sql(ByVal text As String, ParamArray values() As Object) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = s.Main.myConnection, .CommandText = text}
-        For Each v In values
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
-        Next
-        Return cmd.Execute()
-    End Function
-
-    Private Function Scalar(ByVal text As String, ParamArray values() As Object) As String
-        Return CStr(Sql(text, values).Fields(0).Value)
-    End Function
-
-    ' Opens a job afresh (its tab closed first) by clicking its link in a group the trial hides: the
-    ' group becomes the active one, as its header's click makes it, and the link is clicked.
-    Private Function OpenFresh(ByVal group As String, ByVal item As String) As DevExpress.XtraTab.XtraTabPage
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = item).ToList()
-            p.Dispose()
-        Next
-        Return s.OpenBehindGate(group, item)
-    End Function
-
-    ' Brings a control to the front as a user does: each tab page that holds it is selected.
-    Private Sub Reveal(ByVal c As Control)
-        Dim p = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage AndAlso TypeOf p.Parent Is TabControl Then DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
-            If TypeOf p Is DevExpress.XtraTab.XtraTabPage AndAlso TypeOf p.Parent Is DevExpress.XtraTab.XtraTabControl Then DirectCast(p.Parent, DevExpress.XtraTab.XtraTabControl).SelectedTabPage = DirectCast(p, DevExpress.XtraTab.XtraTabPage)
-            p = p.Parent
-        End While
-    End Sub
-
-    ' Clicks a button as a user does, once it is in view.
-    Private Function Click(ByVal b As Button) As List(Of String)
-        Reveal(b)
-        Assert.True(b.Visible AndAlso b.Enabled, b.Name & " is not to be clicked")
-        Return s.Saying(Sub() b.PerformClick())
-    End Function
-
     ' A user's click on a check box of the program (the box inside the editor).
     Private Sub Tick(ByVal c As DevExpress.XtraEditors.CheckEdit)
         Dim box = c.Controls.OfType(Of CheckBox)().Single()
@@ -59,13 +21,13 @@ Public Class StockJobs
 
     ' A supplier saved through Suppliers (its name, code and first address line). Gives its id.
     Private Function Supplier(ByVal code As String, ByVal name As String) As String
-        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        Dim f = Session.Find(Of frmSupps)(s.OpenFresh(Stock, "Suppliers"))
         s.Boxes.Run(Sub() f.btnReset.PerformClick())
         f.txtSuppName.Text = name
         f.txtSuppCode.Text = code
         f.txtAdd1.Text = "1 Mill Lane"
         Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Return Scalar("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", code)
+        Return s.Scalar("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", code)
     End Function
 
     ' A supplier tagged against an item's range on the Stock Records Ranges tab (the item's first, so
@@ -73,13 +35,13 @@ Public Class StockJobs
     ' commercial costs. Gives the screen.
     Private Function StockSupplier(ByVal code As String, ByVal range As String, ByVal supplierName As String, ByVal suppCode As String, ByVal suppDesc As String, Optional ByVal retail As String = Nothing, Optional ByVal commercial As String = Nothing) As frmStockRecords
         Dim f = FindItem(code)
-        Reveal(f.lvRanges)
+        Session.Reveal(f.lvRanges)
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
-        Assert.Empty(PickingRow(supplierName, Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Empty(s.PickingRow(supplierName, Sub() f.btGetSuppliers.PerformClick()))
         s.Boxes.Run(Sub() f.lvSupps.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = supplierName).Selected = True)
         f.tbNewSuppCode.Text = suppCode
         f.tbNewSuppDesc.Text = suppDesc
-        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, s.Clicking(f.btAddNewCode))
         If retail IsNot Nothing Then
             s.Boxes.Run(Sub() f.lvSupplierPrices.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = suppCode).Selected = True)
             Edit(f, f.lRetCost, retail)
@@ -97,36 +59,36 @@ Public Class StockJobs
     ' account code the user may use) is written as the Finance tests write it, no screen here entering
     ' it. Gives the order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
-        If Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
-            Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
-            Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
-            Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
-            Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
-            Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
+        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
+            s.Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
+            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+            s.Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
+            s.Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
+            s.Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
         End If
-        If Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
+        If s.Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
             ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
             ' item of each list, Save New), with what its lists need entered on System Options: a sales
             ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
-            Dim m = SysMenu()
-            If Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
+            Dim m = s.SysMenu()
+            If s.Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
                 s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
                 Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
                 outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
                 outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
                 outlets.txtAdd1.Text = "1 Mill Lane" : outlets.txtTelNo.Text = "0123"
-                s.Boxes.Run(Sub() Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
             End If
             s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
             Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
             For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
                 Dim v = lookups.GridViewTables
                 v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Table")) = row(0))
-                s.Boxes.Run(Sub() Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
                 lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
-                s.Boxes.Run(Sub() Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
             Next
-            Dim c = Session.Find(Of frmCusts)(OpenFresh("Help Desk", "Customers"))
+            Dim c = Session.Find(Of frmCusts)(s.OpenFresh("Help Desk", "Customers"))
             s.Boxes.Run(Sub() c.btnNew.PerformClick())
             c.txtCustName.Text = "Stock Room"
             c.txtCreditLimit.Text = "1000"
@@ -137,11 +99,11 @@ Public Class StockJobs
             Next
             Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
         End If
-        Dim staffId = Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
+        Dim staffId = s.Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
         Dim no As String = Nothing
-        Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
+        s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
         Try
-            Dim menu = Session.Find(Of myPurchasingMenu)(OpenFresh("Finance", "Purchasing"))
+            Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
             s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
             Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
             f.cboxSuppName.SelectedItem = supplierName
@@ -156,7 +118,7 @@ Public Class StockJobs
             f.chkReqDelDate.Checked = True
             f.dtpReqDelDate.Value = Today.AddDays(1)
             Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
-            no = Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
+            no = s.Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
             Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
             ' authorised: the buyer made an authoriser in Purchase Management (once), then Authorise
             ' PO's, in edit mode (two letters of the password), authorises the order's line
@@ -171,36 +133,27 @@ Public Class StockJobs
             s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
             Dim a = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
             Dim order = a.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = no)
-            Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
+            Session.Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
             s.Boxes.Run(Sub() order.Selected = True)
-            Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
+            Session.Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
             a.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter1.Text), 1)
             a.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter2.Text), 1)
             Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
             s.Boxes.Run(Sub() a.lviewItems.Items(0).Checked = True)
             Assert.Empty(s.Saying(Sub() a.rbAuth.Checked = True))
-            Assert.Equal("Y", Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
+            Assert.Equal("Y", s.Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
         Finally
-            Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
+            s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
         End Try
-        Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
-        Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
-        Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
+        s.Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
+        s.Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
+        s.Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
         Return no
-    End Function
-
-    ' System Options, opened afresh from its button.
-    Private Function SysMenu() As mySysMenu
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(x) x.Text = "System Options").ToList()
-            p.Dispose()
-        Next
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Return Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
     End Function
 
     ' The id of a range, by its name.
     Private Function RangeId(ByVal name As String) As String
-        Return Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
+        Return s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", name)
     End Function
 
     ' A published stock item with one range, entered as a user does: its stock type (Stock Types, code
@@ -209,46 +162,46 @@ Public Class StockJobs
     ' the range (which writes its costing and levels rows: maximum 1, minimum 0) and gives the range a
     ' list price of 20. Gives the item's stock id.
     Private Function StockItemWithARange(ByVal typeCode As Integer, ByVal code As String, ByVal range As String) As Integer
-        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         t.txtCode.Text = CStr(typeCode)
         t.txtDesc.Text = "Type of " & code
         Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
-        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         r.txtRangeName.Text = range
         s.Picking(Sub() r.btLUPriceGroup.PerformClick())
         s.Picking(Sub() r.btLUCatType.PerformClick())
         Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
-        Dim l = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        Dim l = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
         l.tbBase.Text = "BIN" & code
         l.tbRow.Text = "1"
         l.tbRack.Text = "A"
         l.tbBay.Text = "1"
         Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = code
-        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+        Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Edit(f, f.lShortDesc, code & " item")
         Edit(f, f.lLongDesc, code & " item")
-        Reveal(f.lStockType)
-        Assert.Empty(PickingRow("Type of " & code, Sub() Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
-        Reveal(f.cPub)
-        If Not f.cPub.Checked Then s.Boxes.Run(Sub() Invoke(f.cPub, "OnClick", EventArgs.Empty))
-        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, PickingRow(range, Sub() Click(f.btAddRange)))
+        Session.Reveal(f.lStockType)
+        Assert.Empty(s.PickingRow("Type of " & code, Sub() Session.Invoke(f.lStockType, "OnClick", EventArgs.Empty)))
+        Session.Reveal(f.cPub)
+        If Not f.cPub.Checked Then s.Boxes.Run(Sub() Session.Invoke(f.cPub, "OnClick", EventArgs.Empty))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow(range, Sub() s.Clicking(f.btAddRange)))
         s.Boxes.Run(Sub() f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = range).Selected = True)
         Edit(f, f.lLpInR, "20")
-        Return CInt(Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
+        Return CInt(s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", code))
     End Function
 
     ' A click on a Stock Records field that opens its edit box, the value typed and Enter pressed.
     Private Sub Edit(ByVal f As frmStockRecords, ByVal field As Label, ByVal value As String)
-        Reveal(field)
-        s.Boxes.Run(Sub() Invoke(field, "OnClick", EventArgs.Empty))
+        Session.Reveal(field)
+        s.Boxes.Run(Sub() Session.Invoke(field, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible, field.Name & " opens no edit box")
         f.EditBox.Text = value
-        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Assert.Equal(value, field.Text)
     End Sub
 
@@ -262,7 +215,7 @@ Public Class StockJobs
     ' does: the item found by its code, "Only Show Locations Assigned to Item" ticked off to list
     ' every location, the location picked and the current level updated. Gives the screen.
     Private Function BookIn(ByVal code As String, ByVal location As String, ByVal qty As Integer) As frmStockBookInOut
-        Dim f = Session.Find(Of frmStockBookInOut)(OpenFresh(Stock, "Stock Book In/Out"))
+        Dim f = Session.Find(Of frmStockBookInOut)(s.OpenFresh(Stock, "Stock Book In/Out"))
         f.txtCodeSearch.Text = code
         Press(f.txtCodeSearch)
         Assert.Equal(1, f.gvResults.RowCount)
@@ -275,7 +228,7 @@ Public Class StockJobs
 
     ' The moves logged for an item, oldest first: type and quantity, and the levels before and after.
     Private Function Moves(ByVal stockId As Integer) As List(Of String)
-        Dim rs = Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
+        Dim rs = s.Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
         Dim found As New List(Of String)
         While Not rs.EOF
             found.Add(String.Format("{0} {1}: current {2} -> {3}, on order {4} -> {5}, unallocated {6} -> {7}", Enumerable.Range(0, 8).Select(Function(i) rs.Fields(i).Value).ToArray()))
@@ -284,48 +237,14 @@ Public Class StockJobs
         Return found
     End Function
 
-    ' Runs a step that asks for a file (a file dialog titled title) and answers it with the file named.
-    Private Function WithFile(ByVal title As String, ByVal file As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Text = title).ToList()
-                                   Dim name = All(Of ComboBox)(d).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                                   Dim ok = All(Of Button)(d).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
-                                   name.Text = IO.Path.GetDirectoryName(file)   ' into the file's folder first, whichever folder the dialog opened in
-                                   ok.PerformClick()
-                                   name.Text = file
-                                   ok.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
-    End Function
-
-    Private Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then found.Add(DirectCast(c, T))
-            found.AddRange(All(Of T)(c))
-        Next
-        Return found
-    End Function
-
-    Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
     ' Stock Types adds a type to its grid and refuses a second one of the same code.
     <Fact>
     Public Sub StockTypesAddsATypeAndRefusesADuplicate()
-        Dim f = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim f = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         f.txtCode.Text = "BOARD"
         f.txtDesc.Text = "Boards"
         Assert.Empty(s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Assert.Equal("Boards", Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
+        Assert.Equal("Boards", s.Scalar("SELECT sTYPEDESC FROM s3STOCKTYPES WHERE sTYPECODE = ?", "BOARD"))
         Assert.Contains("BOARD", Enumerable.Range(0, f.GridViewStockTypes.RowCount).Select(Function(i) CStr(f.GridViewStockTypes.GetRowCellValue(i, "Type Code"))))
         f.txtDesc.Text = "Boards again"
         Assert.Equal({"The Stock Type Code you are trying to Add already exists. Please check and try again."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
@@ -334,13 +253,13 @@ Public Class StockJobs
     ' Colours saves a new colour after asking and wants every field filled.
     <Fact>
     Public Sub ColoursAddsAColour()
-        Dim f = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        Dim f = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
         f.tbColourName.Text = "Beech"
         f.tbCode.Text = "BEE"
         f.tbDescription.Text = "Light beech"
         f.ChkAvailable.Checked = True
         Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() f.btAdd.PerformClick()))
-        Assert.Equal("BEE", Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
+        Assert.Equal("BEE", s.Scalar("SELECT cCODE FROM s3COLOURS WHERE cNAME = ? AND cAVAILABLE = 'True'", "Beech"))
         f.tbColourName.Text = "Walnut"
         Assert.Equal({"Make sure all fields are filled corectly."}, s.Saying(Sub() f.btAdd.PerformClick()))
     End Sub
@@ -348,7 +267,7 @@ Public Class StockJobs
     ' Locations adds a location to its list; a blank Bay is refused.
     <Fact>
     Public Sub LocationsAddsALocation()
-        Dim f = Session.Find(Of frmLocations)(OpenFresh(Stock, "Locations"))
+        Dim f = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
         f.tbBase.Text = "WH1"
         f.tbRow.Text = "1"
         f.tbRack.Text = "1"
@@ -364,15 +283,15 @@ Public Class StockJobs
     ' Suppliers saves a new supplier after asking and shows it; a second one of the same code is refused.
     <Fact>
     Public Sub SuppliersAddsASupplier()
-        Dim f = Session.Find(Of frmSupps)(OpenFresh(Stock, "Suppliers"))
+        Dim f = Session.Find(Of frmSupps)(s.OpenFresh(Stock, "Suppliers"))
         s.Boxes.Run(Sub() f.btnReset.PerformClick())
         f.txtSuppName.Text = "Timber Co"
         f.txtSuppCode.Text = "TIM01"
         f.txtAdd1.Text = "1 Mill Lane"
         Assert.Equal({"Save the New Supplier Details?"}, s.Saying(Sub() f.btnAddNew.PerformClick()))
-        Assert.Equal("Timber Co", Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
+        Assert.Equal("Timber Co", s.Scalar("SELECT sCOMPANYNAME FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01"))
         Assert.Equal("TIM01", f.lblSUPPCODE.Text)
-        Assert.Equal(CStr(s.Main.UserId), Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
+        Assert.Equal(CStr(s.Main.UserId), s.Scalar("SELECT sADDEDBY FROM s3SUPPLIERS WHERE sCODE = ?", "TIM01").Trim())
         Assert.Equal({"The Supplier Code you are trying to add already exists. Please enter another one."}, s.Saying(Sub() f.btnAddNew.PerformClick()))
     End Sub
 
@@ -380,65 +299,45 @@ Public Class StockJobs
     ' copies it to a new code; a code that exists already is refused.
     <Fact>
     Public Sub StockRecordsAddsFindsAndCopiesItems()
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
         Assert.Equal("Edit Mode", f.lbMode.Text)
         For Each code In {"CAB600", "DOOR500"}
             f.tbNewItem.Text = code
-            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, Click(f.btAddNewItem))
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
         Next
-        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE IN (?, ?)", "CAB600", "DOOR500"))
         f.tbNewItem.Text = "CAB600"
-        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, Click(f.btAddNewItem))
+        Assert.Equal({"The New Item Code you are trying to Add already Exists."}, s.Clicking(f.btAddNewItem))
         f.chkUnpublish.Checked = True
         f.cbFuzzy.Checked = True
         f.tbCode.Text = "cab"
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal("1", f.lblResults.Text)
         Assert.Equal("CAB600", f.lProductCode.Text)
         ' amend: a click on the short description opens its edit box; Enter saves it
-        Reveal(f.lShortDesc)
-        s.Boxes.Run(Sub() Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
+        Session.Reveal(f.lShortDesc)
+        s.Boxes.Run(Sub() Session.Invoke(f.lShortDesc, "OnClick", EventArgs.Empty))
         Assert.True(f.EditBox.Visible)
         f.EditBox.Text = "Cabinet 600 wide"
-        s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Assert.Equal("Cabinet 600 wide", f.lShortDesc.Text)
-        Assert.Equal("Cabinet 600 wide", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
+        Assert.Equal("Cabinet 600 wide", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB600"))
         f.tbCopytoCode.Text = "CAB601"
         f.tbCopytoDesc.Text = "Cabinet 601"
-        Dim said = Click(f.btCopyCode)
+        Dim said = s.Clicking(f.btCopyCode)
         Assert.Equal("Are you sure you want to Copy the Current Product to New Code 'CAB601'? This may take a minute or two.", said.First())
-        Assert.Equal("Cabinet 601", Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
+        Assert.Equal("Cabinet 601", s.Scalar("SELECT sDESCRIPTION FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "CAB601"))
     End Sub
 
     ' Stock Records finds an item in edit mode, its code typed in and searched for.
     Private Function FindItem(ByVal code As String) As frmStockRecords
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbCode.Text = code
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         Assert.Equal(code, f.lProductCode.Text)
         Return f
-    End Function
-
-    ' Runs a step that opens the program's list picker, and takes (ticks and selects) its row of the text given.
-    Private Function PickingRow(ByVal text As String, ByVal stepToRun As Action) As List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
-                                   For Each item As ListViewItem In d.lvPicker.Items
-                                       item.Selected = item.Text = text
-                                       item.Checked = item.Text = text
-                                   Next
-                                   d.btOk.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return s.Saying(stepToRun)
-        Finally
-            t.Stop()
-        End Try
     End Function
 
     ' Stock Records' Levels tab adds a location to an item's range and shows it; the same location
@@ -447,12 +346,12 @@ Public Class StockJobs
     Public Sub StockRecordsAddsALocationToAnItemsRange()
         Dim id = StockItemWithARange(71, "PANEL7", "Maple")
         Dim f = FindItem("PANEL7")
-        Reveal(f.lvRangeLevels)
+        Session.Reveal(f.lvRangeLevels)
         f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Maple").Selected = True
-        Assert.Equal({"Add this New Location for the Item?"}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
-        Assert.Equal(Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
+        Assert.Equal({"Add this New Location for the Item?"}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3STOCKLOCATIONS WHERE BASE = ?", "BINPANEL7"), s.Scalar("SELECT sLOCATIONID FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ? AND sCOLOURID = ?", id, RangeId("Maple")))
         Assert.Equal({"1", "BINPANEL7"}, {f.lrLocTot.Text, f.lrBase.Text})
-        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
+        Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
 
     ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
@@ -462,37 +361,37 @@ Public Class StockJobs
         Dim id = StockItemWithARange(72, "DRAWER8", "Beech")
         Dim supplierId = Supplier("RUN", "Runner Supplies")
         Dim f = FindItem("DRAWER8")
-        Reveal(f.lvRanges)
+        Session.Reveal(f.lvRanges)
         f.lvRanges.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Beech").Selected = True
-        Assert.Empty(PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Empty(s.PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         Dim tagged = f.lvSupps.Items.Cast(Of ListViewItem)().Single()
         Assert.Equal({"Runner Supplies", "X", supplierId}, tagged.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
-        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
+        Assert.Equal({"The Supplier is aleady Taggeed against this Range and therefore cannot be Added again."}, s.PickingRow("Runner Supplies", Sub() f.btGetSuppliers.PerformClick()))
         tagged.Selected = True
         f.tbNewSuppCode.Text = "R-800"
         f.tbNewSuppDesc.Text = "Runner 800"
-        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, Click(f.btAddNewCode))
-        Dim r = Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
-        Assert.Equal({"Runner 800", supplierId, Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+        Assert.Equal({"Are you sure you want to Add the New Code Details?", "The New Code was Added."}, s.Clicking(f.btAddNewCode))
+        Dim r = s.Sql("SELECT sSUPPDESC, sSUPPLIERID, sRANGECOSTID FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "R-800")
+        Assert.Equal({"Runner 800", supplierId, s.Scalar("SELECT SYSID FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id)}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
     ' Stock Records' Structure tab: a new item's structure takes its sizes through the edit box, each
     ' saved to the item's structure row.
     <Fact>
     Public Sub StockRecordsSetsAnItemsStructureSizes()
-        Dim f = Session.Find(Of frmStockRecords)(OpenFresh(Stock, "Stock Records"))
-        Assert.Empty(Click(f.btEdit))
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
         f.tbNewItem.Text = "SIDE720"
-        Click(f.btAddNewItem)
+        s.Clicking(f.btAddNewItem)
         f.tbCode.Text = "SIDE720"
-        Assert.Empty(Click(f.bCodeSearch))
+        Assert.Empty(s.Clicking(f.bCodeSearch))
         For Each size In {New With {.Box = f.lXd, .Value = "720"}, New With {.Box = f.lyd, .Value = "560"}, New With {.Box = f.lzd, .Value = "18"}}
-            Reveal(size.Box)
-            s.Boxes.Run(Sub() Invoke(size.Box, "OnClick", EventArgs.Empty))
+            Session.Reveal(size.Box)
+            s.Boxes.Run(Sub() Session.Invoke(size.Box, "OnClick", EventArgs.Empty))
             f.EditBox.Text = size.Value
-            s.Boxes.Run(Sub() Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+            s.Boxes.Run(Sub() Session.Invoke(f.EditBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
         Next
-        Dim r = Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
+        Dim r = s.Sql("SELECT sX, sY, sZ FROM s3STOCKSTRUCTURE WHERE sSTOCKID = (SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?)", "SIDE720")
         Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
@@ -504,26 +403,26 @@ Public Class StockJobs
         Dim part = StockItemWithARange(78, "HINGE5", "Steel")
         ' the part's range costs 8 (no screen shows a way to enter a range's cost price: Stock Records
         ' hides its Lift Cost and Copy Cost buttons)
-        Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
+        s.Sql("UPDATE s3STOCKRANGECOSTING SET sCOSTPRICE = 8 WHERE sSTOCKID = ?", part)
         ' a colour (Colours), given to the item on its Colours tab; two of the part on its BOM tab
-        Dim c = Session.Find(Of frmColours)(OpenFresh(Stock, "Colours"))
+        Dim c = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
         c.tbColourName.Text = "Sage"
         c.tbCode.Text = "SAG"
         c.tbDescription.Text = "Sage"
         c.ChkAvailable.Checked = True
         Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() c.btAdd.PerformClick()))
         Dim f = FindItem("UNIT9")
-        Assert.Empty(PickingRow("Sage", Sub() Click(f.btAddColourSelection)))
-        Reveal(f.tbAddCode)
+        Assert.Empty(s.PickingRow("Sage", Sub() s.Clicking(f.btAddColourSelection)))
+        Session.Reveal(f.tbAddCode)
         f.tbAddCode.Text = "HINGE5"
         f.tbQTY.Text = "2"
-        s.Boxes.Run(Sub() Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
         f.cbHand.SelectedItem = "Unhanded"
-        Assert.Empty(Click(f.btAddSubFromCode))
-        Assert.Equal("2", Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
-        Assert.Empty(Click(f.btCostCurrent))
+        Assert.Empty(s.Clicking(f.btAddSubFromCode))
+        Assert.Equal("2", s.Scalar("SELECT bQTY FROM s3BILLOFMATERIALS WHERE bSTOCKID = ? AND bCHILD <> bSTOCKID", id))
+        Assert.Empty(s.Clicking(f.btCostCurrent))
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
-        Dim r = Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
+        Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
@@ -541,14 +440,14 @@ Public Class StockJobs
         Assert.Equal(1, f.gvLocations.RowCount)
         Assert.Equal(5, CInt(f.gvLocations.GetRowCellValue(0, "No At Loc")))
         Tick(f.chkboxShowLocsForItem)
-        Assert.Equal(CInt(Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
+        Assert.Equal(CInt(s.Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
         Tick(f.chkboxShowLocsForItem)
         Assert.Equal("BINSHELF1", CStr(f.gvLocations.GetRowCellValue(0, "BASE")))
         f.gvLocations.FocusedRowHandle = 0
         f.txtQty.Value = -2
         Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
         Assert.Equal("3", f.txtCurr.Text)
-        Assert.Equal("3", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
+        Assert.Equal("3", s.Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
         Assert.Equal({"BOOK IN 5: current 0 -> 5, on order 0 -> 0, unallocated 0 -> 0",
                       "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(id))
     End Sub
@@ -558,7 +457,7 @@ Public Class StockJobs
     ' quantity, range and the current level before and after it; a search by user name finds them.
     <Fact>
     Public Sub StockTransactionsListsTheMoves()
-        Dim f = Session.Find(Of frmStockTrans)(OpenFresh(Stock, "Stock Transactions"))
+        Dim f = Session.Find(Of frmStockTrans)(s.OpenFresh(Stock, "Stock Transactions"))
         f.rdSearchBy.SelectedIndex = 3
         f.txtSearch.Text = "ADMIN"
         Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
@@ -578,7 +477,7 @@ Public Class StockJobs
     Public Sub StockTakeCountsALocationAndUpdatesTheLevels()
         Dim id = StockItemWithARange(74, "PLINTH1", "Plain")
         BookIn("PLINTH1", "BINPLINTH1", 8)
-        Dim f = Session.Find(Of frmStockTake)(OpenFresh(Stock, "Stock Take"))
+        Dim f = Session.Find(Of frmStockTake)(s.OpenFresh(Stock, "Stock Take"))
         f.tcStockTake.SelectedTab = f.tbCreate
         Assert.Equal({"Please fill in required data"}, s.Saying(Sub() f.btList.PerformClick()))
         f.tbName.Text = "Plinth count"
@@ -589,7 +488,7 @@ Public Class StockJobs
         Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, s.Saying(Sub() f.bPublish.PerformClick()))
         f.dtLoadDate.Value = Today
         f.dtFromDate.Value = Today
-        s.Boxes.Run(Sub() Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
         f.tbLoadName.SelectedItem = "Plinth count"
         Assert.Empty(s.Saying(Sub() f.btLoad.PerformClick()))
         Dim row = f.dgvStockList.Rows(0)
@@ -597,8 +496,8 @@ Public Class StockJobs
         Assert.Equal(8, CInt(row.Cells("Expected").Value))
         row.Cells(7).Value = 7
         Assert.Equal({"Are you sure this will reset stock levels for these items", "Successfully updated live stock"}, s.Saying(Sub() f.btUpdate.PerformClick()))
-        Assert.Equal("7", Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
-        Assert.Equal("7", Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+        Assert.Equal("7", s.Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
+        Assert.Equal("7", s.Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
         Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(id).Last())
     End Sub
 
@@ -608,7 +507,7 @@ Public Class StockJobs
     Public Sub StockExportWritesTheItemsToAFile()
         StockItemWithARange(75, "WORKTOP1", "Country")
         Dim country = "Country (" & RangeId("Country") & ")"
-        Dim f = Session.Find(Of frmExport)(OpenFresh(Stock, "Stock Export"))
+        Dim f = Session.Find(Of frmExport)(s.OpenFresh(Stock, "Stock Export"))
         Dim notRequired = f.lvCatTypes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "NOT REQUIRED")
         notRequired.Checked = False
         Assert.Equal({"You must at least tick one Catalogue Type."}, s.Saying(Sub() f.btnExports.PerformClick()))
@@ -618,7 +517,7 @@ Public Class StockJobs
         f.cboxKit.Checked = False
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs export " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.Delete(file)
-        Dim said = WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
+        Dim said = s.WithFile("Export File To", file, Sub() f.btnExports.PerformClick())
         Assert.Equal("Product Information Saved as '" & file & "'", said.Last())
         Dim lines = IO.File.ReadAllLines(file)
         Assert.StartsWith("Product Code,Description,Category,Width,Height,Depth,Range Dependant Units,", lines(0))
@@ -637,12 +536,12 @@ Public Class StockJobs
     Public Sub SupplierStockImportAddsTheFilesItems()
         ' the supplier, range and stock type, entered through Suppliers, Ranges and Stock Types
         Dim supplierId = Supplier("IMP01", "Import Supplies")
-        Dim r = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         r.txtRangeName.Text = "Import Shaker"
         s.Picking(Sub() r.btLUPriceGroup.PerformClick())
         s.Picking(Sub() r.btLUCatType.PerformClick())
         Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
-        Dim t = Session.Find(Of frmStockTypes)(OpenFresh(Stock, "Stock Types"))
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
         t.txtCode.Text = "97"
         t.txtDesc.Text = "Doors"
         Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
@@ -651,19 +550,19 @@ Public Class StockJobs
         IO.File.WriteAllLines(file, {head.TrimEnd(","c),
             "DOOR715,Shaker door 715,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,",
             "DOOR716,Shaker door 716,,97,True,False,False,True,K,47.00,21.00,19.00,Nobody,NOBODY,True,SD-716,Door 716,1,1,1,5,10,2,Import Shaker,False,,False,"})
-        Dim f = Session.Find(Of frmSuppStockImp)(OpenFresh(Stock, "Supplier Stock Import"))
+        Dim f = Session.Find(Of frmSuppStockImp)(s.OpenFresh(Stock, "Supplier Stock Import"))
         Assert.Equal({"You haven't selected a Stock File to Import."}, s.Saying(Sub() f.btnAddProds.PerformClick()))
-        WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        s.WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
         Assert.Equal("File Location: '" & file & "'", f.tbFileName.Text)
         Dim said = s.Saying(Sub() f.btnAddProds.PerformClick())
         Assert.Equal("Are you sure you want to Add/Update the Stock?", said.First())
         Assert.Contains("Codes Added: 1", said.Last())
         Assert.Contains("Codes Skipped: 1", said.Last())
-        Dim id = Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
-        Assert.Equal("Shaker door 715", Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
-        Assert.Equal("45.5", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
-        Assert.Equal("SD-715", Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
-        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        Dim id = s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR715")
+        Assert.Equal("Shaker door 715", s.Scalar("SELECT sSHORTDESC FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id))
+        Assert.Equal("45.5", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
+        Assert.Equal("SD-715", s.Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
         IO.File.Delete(file)
     End Sub
 
@@ -678,9 +577,9 @@ Public Class StockJobs
         Supplier("HGS", "Hinge Supplies")
         StockSupplier("HINGE9", "Standard", "Hinge Supplies", "HG-9", "Hinge 9", "3", "2")
         Dim po = PurchaseOrder("Hinge Supplies", "HINGE9", 6, "HGS-6")
-        Dim line = Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
+        Dim line = s.Scalar("SELECT SYSID FROM s3POLINE WHERE pPONO = ?", po)
 
-        Dim f = Session.Find(Of frmGoodsIn)(OpenFresh("Goods In", "Delivery Notes"))
+        Dim f = Session.Find(Of frmGoodsIn)(s.OpenFresh("Goods In", "Delivery Notes"))
         Assert.Equal({"Please fill in all the fields"}, s.Saying(Sub() f.btnNewPO.PerformClick()))
         f.tbSup.Text = "Hinge"
         s.Picking(Sub() f.btSupFind.PerformClick())
@@ -696,7 +595,7 @@ Public Class StockJobs
         s.Picking(Sub() f.btRelPo.PerformClick())
         Assert.Equal({"Created link"}, s.Saying(Sub() f.btAddPo.PerformClick()))
         ' (the note's list of orders shows only orders made for a customer; this one is for stock)
-        Assert.Equal(Scalar("SELECT SYSID FROM s3POMAIN WHERE pPONO = ?", po), Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3POMAIN WHERE pPONO = ?", po), s.Scalar("SELECT POID FROM s3DISPATCHNOTEPOS WHERE DISPNOTEID = ?", f.tbDISPNOTESYSID.Text))
 
         s.Boxes.Run(Sub() f.tcGoodsIn.SelectedTab = f.tpUpdate)
         Assert.Equal(1, f.lvUpdate.Items.Count)
@@ -704,13 +603,13 @@ Public Class StockJobs
         Assert.Equal("6", f.tbReq.Text)
         f.tbQTYREC.Text = "4"
         Assert.True(f.cbReason.Visible)
-        s.Boxes.Run(Sub() Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
         f.cbReason.SelectedItem = "Missing"
         Dim no As New MessageBoxes(2)   ' no labels printed
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?"}, no.Said)
-        Assert.Equal("MIS", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
-        Assert.Equal("ORD", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
+        Assert.Equal("MIS", s.Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("ORD", s.Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
         s.Boxes.Run(Sub() f.lvUpdate.Items(0).Selected = True)
         Assert.Equal("2", f.tbReq.Text)
         f.tbQTYREC.Text = "2"
@@ -718,14 +617,14 @@ Public Class StockJobs
         no = New MessageBoxes(2)
         no.Run(Sub() f.btUpdate.PerformClick())
         Assert.Equal({"Line update successful. Print Labels?", "Accounts have been informed."}, no.Said)
-        Assert.Equal(6, CInt(Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", line)))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
-        Assert.Equal("REC", Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
-        Dim levels = Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
+        Assert.Equal(6, CInt(s.Scalar("SELECT pQTYREC FROM s3POLINE WHERE SYSID = ?", line)))
+        Assert.Equal("REC", s.Scalar("SELECT pSTATUS FROM s3POLINE WHERE SYSID = ?", line))
+        Assert.Equal("REC", s.Scalar("SELECT pSTATUS FROM s3POMAIN WHERE pPONO = ?", po))
+        Dim levels = s.Sql("SELECT sCURRENT, sONORDER, sUNALLOCATED FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
         Assert.Equal({6, 0, 6}, Enumerable.Range(0, 3).Select(Function(i) CInt(levels.Fields(i).Value)))
         Assert.Equal({"GOODS IN 4: current 0 -> 4, on order 6 -> 2, unallocated 0 -> 4",
                       "GOODS IN 2: current 4 -> 6, on order 2 -> 0, unallocated 4 -> 6"}, Moves(id))
-        Assert.Equal("DN-77", Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
+        Assert.Equal("DN-77", s.Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
     End Sub
 
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
@@ -736,7 +635,7 @@ Public Class StockJobs
         ' its supplier's prices (retail 10, commercial 6 for a pack of 1) on the Stock Records Ranges tab
         Supplier("PNL", "Panel Supplies")
         StockSupplier("PANEL9", "Panel", "Panel Supplies", "P-9", "Panel 9", "10", "6")
-        Dim page = OpenFresh(Stock, "Stock Valuations")
+        Dim page = s.OpenFresh(Stock, "Stock Valuations")
         Dim f = Session.Find(Of frmStockVals)(page)
         f.txtStockSearch.Text = "PANEL9"
         Dim value = Function()
@@ -762,7 +661,7 @@ Public Class StockJobs
         Supplier("EXP", "Expected Supplies")
         StockSupplier("BRACKET1", "Bracket", "Expected Supplies", "EX-1", "Bracket", "1", "1")
         Dim po = PurchaseOrder("Expected Supplies", "BRACKET1", 3, "REF-A")
-        Dim f = Session.Find(Of frmExpectedDels)(OpenFresh("Goods In", "Expected/Overdue Deliveries"))
+        Dim f = Session.Find(Of frmExpectedDels)(s.OpenFresh("Goods In", "Expected/Overdue Deliveries"))
         Dim wanted = Today.AddDays(1)
         If wanted.DayOfWeek = DayOfWeek.Monday Then s.Boxes.Run(Sub() f.btnForward.PerformClick())   ' (next week's)
         Dim day = {f.tvMon, f.tvTue, f.tvWed, f.tvThu, f.tvFri, f.tvSat, f.tvSun}((CInt(wanted.DayOfWeek) + 6) Mod 7)
@@ -775,7 +674,7 @@ Public Class StockJobs
     <Fact>
     Public Sub RouteMaintenanceAddsARouteType()
         DefaultMachineGroup(7986001, "Cutting")
-        Dim f = Session.Find(Of frmRouteMaintenance)(OpenFresh(Stock, "Route Maintenance"))
+        Dim f = Session.Find(Of frmRouteMaintenance)(s.OpenFresh(Stock, "Route Maintenance"))
         Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.BtnAdd.PerformClick()))
         f.txtroutename.Text = "Cut and edge"
         f.ChkX.Checked = True
@@ -783,16 +682,16 @@ Public Class StockJobs
         Assert.Empty(said)
         Dim v = f.GvRouteTypes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Name")) = "Cut and edge")
-        Dim group = Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
+        Dim group = s.Scalar("SELECT GROUPID FROM agROUTETYPETYPES WHERE ROUTENAME = ?", "Cut and edge")
         Assert.Equal(DefaultGroupId(), group)
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", group), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Stock Blocking takes a customer type into its blocking list once; a second time it says so.
     <Fact>
     Public Sub StockBlockingTakesACustomerType()
         ' a division and a customer type of it, entered in System Options > Divisions/Customer Types
-        Dim m = SysMenu()
+        Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
         Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
         types.txtDivName.Text = "Trade"
@@ -802,7 +701,7 @@ Public Class StockJobs
         types.txtCustCode.Text = "TRD"
         types.cboxCustDivision.SelectedItem = "Trade"
         Assert.Empty(s.Saying(Sub() types.btnAddNewCust.PerformClick()))
-        Dim f = Session.Find(Of frmStockCustTypeBlock)(OpenFresh(Stock, "Stock Blocking"))
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
         Dim v = f.gvCustTypes
         v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Customer Type")) = "Trade counter")
         Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
@@ -815,7 +714,7 @@ Public Class StockJobs
     <Fact>
     Public Sub RoutesAddsARouteStage()
         DefaultMachineGroup(7989001, "Edging")
-        Dim f = Session.Find(Of frmAddRoute)(OpenFresh(Stock, "Routes"))
+        Dim f = Session.Find(Of frmAddRoute)(s.OpenFresh(Stock, "Routes"))
         f.tbRoute.Text = "Edge band"
         f.tbCode.Text = "EB1"
         Assert.Equal({"Please fill in all fields"}, s.Saying(Sub() f.btAddColourSelection.PerformClick()))
@@ -823,14 +722,14 @@ Public Class StockJobs
         Assert.Empty(s.Saying(Sub() f.btAddColourSelection.PerformClick()))
         Dim stage = f.lvROUTES.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Edge band")
         Assert.Equal({"Edge band", "EB1", "2.5"}, stage.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(3).Select(Function(x) x.Text))
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), stage.SubItems(4).Text)
     End Sub
 
     ' Ranges adds two ranges, each with the price group and catalogue type picked from their lists,
     ' and lists them; a range whose name is taken already is refused.
     <Fact>
     Public Sub RangesAddsTwoRangesAndRefusesADuplicate()
-        Dim f = Session.Find(Of frmRanges)(OpenFresh(Stock, "Ranges"))
+        Dim f = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
         For Each name In {"Oak Shaker", "Walnut Slab"}
             f.txtRangeName.Text = name
             s.Picking(Sub() f.btLUPriceGroup.PerformClick())
@@ -843,14 +742,14 @@ Public Class StockJobs
         f.txtRangeName.Text = "Oak Shaker"
         s.Picking(Sub() f.btLUPriceGroup.PerformClick())
         Assert.Equal({"You cannot Add this Range as it already exists. Please check and re-enter."}, s.Saying(Sub() f.btAddRange.PerformClick()))
-        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3RANGES WHERE rRANGENAME = ?", "Oak Shaker"))
     End Sub
 
     ' Routes New adds a route stage (description, code, cost) to the default machine group and lists it.
     <Fact>
     Public Sub RoutesNewAddsARouteStage()
         DefaultMachineGroup(7992001, "Drilling")
-        Dim f = Session.Find(Of frmRoutes)(OpenFresh(Stock, "Routes New"))
+        Dim f = Session.Find(Of frmRoutes)(s.OpenFresh(Stock, "Routes New"))
         f.TxtRouteName.Text = "Hinge bore"
         f.TxtCode.Text = "HB1"
         f.TxtCost.Text = "1.5"
@@ -859,7 +758,7 @@ Public Class StockJobs
         Dim v = f.GvRoutes
         Dim row = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Hinge bore")
         Assert.Equal({"HB1", "1.5"}, {CStr(v.GetRowCellValue(row, "Code")), Convert.ToString(v.GetRowCellValue(row, "Cost"))})
-        Assert.Equal(Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
+        Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
     ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
@@ -873,8 +772,8 @@ Public Class StockJobs
         StockSupplier("KNOB3", "Brass", "Knob Supplies", "K-3", "Knob 3", "10", "6")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs prices " & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(file, {"0," & supplierId & ",Knob Supplies,KNOB3,K-3,Brass knob 3,12,7,K-3,25"})
-        Dim f = Session.Find(Of frmImport)(OpenFresh(Stock, "Update Products"))
-        WithFile("Open", file, Sub() Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        Dim f = Session.Find(Of frmImport)(s.OpenFresh(Stock, "Update Products"))
+        s.WithFile("Open", file, Sub() Session.Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
         Assert.Equal(file, f.tbFileName.Text)
         s.Boxes.Run(Sub() f.Button1.PerformClick())
         Assert.Equal("K-3", CStr(f.dgvImp.Rows(0).Cells("SUPPCODE").Value))
@@ -886,9 +785,9 @@ Public Class StockJobs
         ' (the file's line is updated; then the grid's empty row for a new line, which the loop also
         ' reads, ends the run with the program's "Problem with update", as it would on Windows)
         Assert.StartsWith("Problem with update", said.Last())
-        Dim r = Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "K-3")
+        Dim r = s.Sql("SELECT sSUPPDESC, sRETAILCOST, sCOMMCOST FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "K-3")
         Assert.Equal({"Brass knob 3", "12", "7"}, Enumerable.Range(0, 3).Select(Function(i) Convert.ToString(r.Fields(i).Value)))
-        Assert.Equal("25", Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id))
+        Assert.Equal("25", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ?", id))
         IO.File.Delete(file)
     End Sub
 
@@ -899,31 +798,31 @@ Public Class StockJobs
         Dim id = StockItemWithARange(76, "LEG4", "Chrome")
         ' its range's levels: a maximum of 20 and a minimum of 5 on the Stock Records Levels tab, 2 booked in
         Dim f0 = FindItem("LEG4")
-        Reveal(f0.lvRangeLevels)
+        Session.Reveal(f0.lvRangeLevels)
         s.Boxes.Run(Sub() f0.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Chrome").Selected = True)
         Edit(f0, f0.lrMax, "20")
         Edit(f0, f0.lrMin, "5")
         BookIn("LEG4", "BINLEG4", 2)
-        Dim f = Session.Find(Of frmMRP)(OpenFresh(Stock, "M.R.P"))
+        Dim f = Session.Find(Of frmMRP)(s.OpenFresh(Stock, "M.R.P"))
         Dim said = s.Saying(Sub() f.Button1.PerformClick())
-        Dim order = Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
+        Dim order = s.Scalar("SELECT sORDERID FROM s3ORDERDETAIL WHERE sITEM = ?", id)
         Assert.Equal({"MRP Order " & order & " is ready to be collated in P.O. Collation"}, said)
-        Assert.Equal(18, CInt(Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", id)))
-        Assert.Equal(RangeId("Chrome"), Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", id))
-        Assert.True(CBool(Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
+        Assert.Equal(18, CInt(s.Scalar("SELECT sQTY FROM s3ORDERDETAIL WHERE sITEM = ?", id)))
+        Assert.Equal(RangeId("Chrome"), s.Scalar("SELECT sRANGE FROM s3ORDERDETAIL WHERE sITEM = ?", id))
+        Assert.True(CBool(s.Scalar("SELECT sMRP FROM s3ORDERS WHERE SYSID = ?", order)))
         Assert.Equal("Complete", f.lbMRP.Text)
     End Sub
 
     ' A default machine group, as Machine Management writes it, unless the session has one already.
     Private Sub DefaultMachineGroup(ByVal id As Integer, ByVal name As String)
-        If Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
-            Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
+        If s.Scalar("SELECT COUNT(*) FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True'") = "0" Then
+            s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", id, name, "")
         End If
     End Sub
 
     ' The default machine group the route screens take: the first of the default ones by name, last first.
     Private Function DefaultGroupId() As String
-        Return Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
+        Return s.Scalar("SELECT TOP 1 sSYSMACHINEGROUPS FROM agMACHINEGROUPS WHERE sDEFAULTGROUP = 'True' ORDER BY sGROUPNAME DESC")
     End Function
 End Class
 
