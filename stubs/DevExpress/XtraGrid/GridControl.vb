@@ -230,12 +230,12 @@ Namespace DevExpress.XtraGrid
         ' table nothing (it never turns dirty): the tick is passed on here.
         Protected Overrides Sub OnCellContentClick(e As DataGridViewCellEventArgs)
             MyBase.OnCellContentClick(e)
-            If View IsNot Nothing Then View.Ticked()
+            If View IsNot Nothing Then View.DirtyChanged()
         End Sub
 
         Protected Overrides Sub OnKeyUp(e As KeyEventArgs)
             MyBase.OnKeyUp(e)
-            If View IsNot Nothing AndAlso e.KeyCode = Keys.Space Then View.Ticked()
+            If View IsNot Nothing AndAlso e.KeyCode = Keys.Space Then View.DirtyChanged()
         End Sub
 
         Protected Overrides Sub OnEditingControlShowing(e As DataGridViewEditingControlShowingEventArgs)

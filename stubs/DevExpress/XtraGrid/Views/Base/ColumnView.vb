@@ -663,19 +663,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
         End Sub
 
-        ' A tick box changes its value at once, as the real grid's does.
+        ' A tick box changes its value at once, as the real grid's does: when the table turns dirty, or
+        ' when it took a tick in without saying so (Mono: see GridSurface's click and space bar).
         Friend Sub DirtyChanged()
             Dim s = Surface
-            If s Is Nothing OrElse s.CurrentCell Is Nothing OrElse Not s.IsCurrentCellDirty OrElse Not TypeOf s.CurrentCell Is DataGridViewCheckBoxCell Then Return
-            RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(s.CurrentCell.RowIndex, ColumnAt(s.CurrentCell.ColumnIndex), s.CurrentCell.EditedFormattedValue))
-            s.CommitEdit(DataGridViewDataErrorContexts.Commit)
-        End Sub
-
-        ' A tick the table took in but did not report (see GridSurface): changes the value as above.
-        Friend Sub Ticked()
-            Dim s = Surface
-            If s Is Nothing OrElse Not s.IsCurrentCellInEditMode OrElse Not TypeOf s.CurrentCell Is DataGridViewCheckBoxCell Then Return
-            If Equals(s.CurrentCell.EditedFormattedValue, s.CurrentCell.FormattedValue) Then Return
+            If s Is Nothing OrElse Not TypeOf s.CurrentCell Is DataGridViewCheckBoxCell Then Return
+            If Not s.IsCurrentCellDirty AndAlso Not (s.IsCurrentCellInEditMode AndAlso Not Equals(s.CurrentCell.EditedFormattedValue, s.CurrentCell.FormattedValue)) Then Return
             RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(s.CurrentCell.RowIndex, ColumnAt(s.CurrentCell.ColumnIndex), s.CurrentCell.EditedFormattedValue))
             s.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
