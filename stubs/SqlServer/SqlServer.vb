@@ -360,14 +360,12 @@ Namespace SqlServerStandIn
                            r = Regex.Replace(vars(p), "^SET\s+(""@\w+"")\s*=", "$1 :=", RegexOptions.IgnoreCase) & ";" & nl
                        ElseIf w = "SELECT" AndAlso Regex.IsMatch(p, "^SELECT\s+@\w+\s*=", RegexOptions.IgnoreCase) Then
                            ' SELECT @a = x, @b = y [FROM ...] -> SELECT x, y INTO "@a", "@b" [FROM ...]
-                           Dim list = p.Substring(6), from = outside(list, "\bFROM\b"), into As New List(Of String), values As New List(Of String)
+                           Dim list = p.Substring(6), from = outside(list, "\bFROM\b"), into As New List(Of String), values As New List(Of String), e = 0
                            If from.Count > 0 Then list = list.Substring(0, from(0).Index)
-                           Dim items = outside(list, ","), i = 0
-                           For Each item In items.Select(Function(c) c.Index).Concat({list.Length})
-                               Dim a = Regex.Match(list.Substring(i, item - i), "^\s*(@\w+)\s*=(.*)$", RegexOptions.Singleline)
+                           For Each item In Args(list & ")", 0, e)
+                               Dim a = Regex.Match(item, "^(@\w+)\s*=(.*)$", RegexOptions.Singleline)
                                into.Add(vars(a.Groups(1).Value))
                                values.Add(vars(a.Groups(2).Value.Trim()))
-                               i = item + 1
                            Next
                            r = "SELECT " & String.Join(", ", values) & " INTO " & String.Join(", ", into) & " " & vars(p.Substring(6 + list.Length)) & ";" & nl
                        Else
