@@ -46,7 +46,8 @@ Public Class SystemOptionsJobs
 
     ' Staff/Users: a new staff member, then a user for them; the user can then switch in (Switch
     ' User), is refused a screen their access level does not reach, and the administrator switches
-    ' back, to a main window that is enabled and can be closed.
+    ' back, to a main window that is enabled and can be closed. The user's server login (a name of this
+    ' run's own: logins are the server's) logs in with the password and reads the tables.
     <Fact>
     Public Sub StaffAndUsersAddsAStaffMemberAndAUserWhoCanLogIn()
         Dim m = s.SysMenu()
@@ -67,23 +68,26 @@ Public Class SystemOptionsJobs
         Assert.Equal("Jane", CStr(f.gvStaff.GetRowCellValue(f.gvStaff.FocusedRowHandle, "Forename")))
         s.Boxes.Run(Sub() f.bbiCreateUser.PerformClick())
         Assert.Equal("jdoe", f.txtUserName.Text)
+        Dim user = "JDoe" & DateTime.Now.ToString("MMddHHmmss")
+        f.txtUserName.Text = user
         f.txtPassword.Text = "secret"
         f.cboxAccess.SelectedItem = "1"
         f.cboxCustType.SelectedItem = "End User"
         s.Boxes.Run(Sub() Session.Click(f.btnSaveUser))
-        ' (The server login the program then adds is SQL Server's CREATE LOGIN, which the stand-in
-        ' does not give: its users all come in through Integrated Security.)
         Assert.Equal({"Are you sure you want to save the new staff member?", "Save the New User Details?",
-                      "Error Adding Login Details to Server. Check Login Details don't already exist in Database.",
                       "The New User details have been Saved."}, s.Boxes.Said.Skip(n))
-        Assert.Equal("1", CStr(s.Sql("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = ? AND st.SURNAME = ?", "jdoe", "Doe").Fields(0).Value))
+        Dim login As New ADODB.Connection(), rs As New ADODB.Recordset()
+        login.Open("Provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=" & s3GBCode.cnstDBNAME & ";User ID=" & user & ";pwd=secret")
+        rs.Open("SELECT u.ACCESSLEVEL FROM s3USER u JOIN s3STAFF st ON st.USERID = u.SYSID WHERE u.USERNAME = CURRENT_USER AND st.SURNAME = 'Doe'", login)
+        Assert.Equal("1", CStr(rs.Fields(0).Value))
+        login.Close()
         ' The trial's licence is for one user: with two enabled now, a further user is refused.
         n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() Session.Click(f.btnSaveUser))
         Assert.Equal({"You have reached the Maximum amount of Users you can setup under your current License agreement."}, s.Boxes.Said.Skip(n))
 
         Dim admin = s.Main.UserId
-        SwitchUser("jdoe", "secret")
+        SwitchUser(user, "secret")
         Assert.Equal("Jane Doe", s.Main.lbluser.Text)
         n = s.Boxes.Said.Count
         Assert.Null(s.SysMenu())
@@ -124,6 +128,21 @@ Public Class SystemOptionsJobs
         t.Start()
         s.Boxes.Run(Sub() s.Main.bbiSwitchUser.PerformClick())
         t.Stop()
+    End Sub
+
+    ' Help Me changes the password of the user logged in (the shipped ADMIN) and of their server
+    ' login; it is then changed back, for the other tests' logins.
+    <Fact>
+    Public Sub HelpMeChangesThePassword()
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Me").ToList()
+            p.Dispose()
+        Next
+        Dim f = Session.Find(Of frmHelpMe)(s.OpenBehindGate("User Options", "Help Me"))
+        For Each password In {"n3wPass", LoginTests.FirstPassword}
+            f.txtPass1.Text = password
+            f.txtPass2.Text = password
+            Assert.Equal({"Update the User Details?", "Your password has been changed."}, s.Clicking(f.btnSave))
+        Next
     End Sub
 
     ' System Alerts (which this edition hides) adds an alert, refuses its code again, and assigns a

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft SQL Server, the part that the ADODB stand-in (stubs/ADODB) and the
 ' System.Data.OleDb stand-in (stubs/OleDb) share. Statements go to PostgreSQL through Npgsql:
 ' this maps an OLE DB connection string to PostgreSQL, rewrites the T-SQL that no function of
-' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC and CREATE PROCEDURE, CONVERT, date part
+' tsql.sql can give (TOP n, [names], ? parameters, @@IDENTITY, USE db, EXEC and CREATE PROCEDURE, CREATE and ALTER LOGIN, CONVERT, date part
 ' names, T-SQL type names and DDL, AS 'alias', ORDER BY 'alias', alias = x, a bare LIMIT, '' and a time alone as a
 ' datetime column's value), binds values, gives SQL Server's native error numbers, and names
 ' result columns as SQL Server would (PostgreSQL gives them in lower case).
@@ -133,6 +133,9 @@ Namespace SqlServerStandIn
         ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
         ' dates (see Dates) lets '', a time alone and hh:mm:ss:mmm meet a datetime column as in SQL Server (see Dated).
         Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing) As String
+            ' CREATE LOGIN [name] WITH PASSWORD = 'p', ... (ALTER LOGIN too): the role "name", spelt as given, that logs in with p
+            Dim login = Regex.Match(sql, "^\s*(CREATE|ALTER)\s+LOGIN\s+\[((?:[^\]]|\]\])*)\]\s+WITH\s+PASSWORD\s*=\s*('(?:[^']|'')*')", RegexOptions.IgnoreCase)
+            If login.Success Then sql = login.Groups(1).Value & " ROLE """ & login.Groups(2).Value.Replace("]]", "]").Replace("""", """""") & """ LOGIN PASSWORD " & login.Groups(3).Value
             Dim lits As New List(Of String), sb As New StringBuilder(), n = 0, i = 0
             ' string literals are set aside, [names] made PostgreSQL's, comments dropped
             Do While i < sql.Length

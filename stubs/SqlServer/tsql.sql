@@ -203,6 +203,21 @@ CREATE OR REPLACE FUNCTION is_srvrolemember(role text, login text DEFAULT curren
   SELECT CASE WHEN r.rolsuper OR (lower(role) = 'dbcreator' AND r.rolcreatedb)
     OR (lower(role) = 'securityadmin' AND r.rolcreaterole) THEN 1 ELSE 0 END
   FROM pg_roles r WHERE lower(r.rolname) = lower(login) $$;
+-- a login is a role that logs in (SqlServer.vb: CREATE LOGIN [name] WITH PASSWORD = 'p' -> CREATE ROLE "name" LOGIN
+-- PASSWORD 'p', ALTER LOGIN -> ALTER ROLE); db_datareader reads and db_datawriter writes the tables of every database
+-- (also those made later: template1 holds the default privileges). The scripts' first user ADMIN has its login.
+SELECT tsql_once('CREATE ROLE db_datareader');
+SELECT tsql_once('CREATE ROLE db_datawriter');
+SELECT tsql_once('CREATE ROLE "ADMIN" LOGIN PASSWORD ''admin'' IN ROLE db_datareader, db_datawriter');
+GRANT USAGE ON SCHEMA dbo, public TO db_datareader, db_datawriter;
+GRANT SELECT ON ALL TABLES IN SCHEMA dbo, public TO db_datareader;
+GRANT INSERT, UPDATE, DELETE ON ALL TABLES IN SCHEMA dbo, public TO db_datawriter;
+ALTER DEFAULT PRIVILEGES IN SCHEMA dbo, public GRANT SELECT ON TABLES TO db_datareader;
+ALTER DEFAULT PRIVILEGES IN SCHEMA dbo, public GRANT INSERT, UPDATE, DELETE ON TABLES TO db_datawriter;
+CREATE OR REPLACE FUNCTION sp_grantdbaccess(loginame text, name_in_db text DEFAULT NULL) RETURNS integer LANGUAGE plpgsql AS $$
+BEGIN EXECUTE format('GRANT CONNECT ON DATABASE %I TO %I', current_database(), loginame); RETURN 0; END $$;
+CREATE OR REPLACE FUNCTION sp_addrolemember(rolename text, membername text) RETURNS integer LANGUAGE plpgsql AS $$
+BEGIN EXECUTE format('GRANT %I TO %I', rolename, membername); RETURN 0; END $$;
 CREATE OR REPLACE VIEW sys.databases AS
   SELECT datname::citext AS name, oid::integer AS database_id FROM pg_database WHERE NOT datistemplate;
 
