@@ -78,8 +78,8 @@ Namespace SqlServerStandIn
         ' A leading USE db switches conn to that database.
         Public Shared Function Command(conn As NpgsqlConnection, sql As String, values As IList, timeout As Integer) As NpgsqlCommand
             Dim db As String = Nothing
-            ' a batch of a procedure's name alone runs it, as EXEC name does
-            If Regex.IsMatch(sql, "^\s*[\w.\[\]]+[\s;]*$") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO)\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
+            ' a batch that starts with a procedure's name, alone or with its values, runs it, as EXEC name does
+            If Regex.IsMatch(sql, "^\s*[\w.\[\]]+([\s;]*$|\s+N?['?@])") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO|WHILE|" & Stmts.Trim().Replace(" ", "|") & ")\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
             Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'|\d:\d{2}:\d{2}:\d{1,3}\s*([AP]M\s*)?'", RegexOptions.IgnoreCase), Dates(conn), Nothing))
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
