@@ -66,6 +66,7 @@ Partial Public Class frmCustServ
                 frmDoc.btnSearchCust.Text = "Document Job Search"
                 frmDoc.TopLevel = False
                 frmDoc.Visible = True
+                frmDoc.Visible = False   ' (in no parent: unseen, as on Windows)
                 frmDoc.Dock = DockStyle.Fill
                 frmDoc.BringToFront()
                 frmDoc.popDocGrid("")

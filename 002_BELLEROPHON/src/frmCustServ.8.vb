@@ -187,6 +187,7 @@ Partial Public Class frmCustServ
                         frmDoc.TopLevel = False
 
                         frmDoc.Visible = True
+                        frmDoc.Visible = False   ' (in no parent: unseen, as on Windows)
 
                         frmDoc.Dock = DockStyle.Fill
                         frmDoc.BringToFront()

@@ -132,6 +132,7 @@ Partial Public Class frmHRCalendar
         frmDetail.Dock = DockStyle.Fill
         frmDetail.myDad = myDad
         frmDetail.Visible = True
+        frmDetail.Visible = False   ' (in no parent: unseen, as on Windows)
         frmDetail.XtraTabControl1.SelectedTabPage = frmDetail.XtraTabPage2
     End Sub
 

@@ -220,7 +220,7 @@ Partial Public Class frmReports2
                             ' This flag carries a cancelled Save As back to the New or Open call
                             ' that asked for the save. That call then skips the new or open step
                             ' and clears the flag.
-                            blnCancel = True
+                            blnCancel = blnHandling
                         End If
 
                     Case ReportCommand.OpenFile

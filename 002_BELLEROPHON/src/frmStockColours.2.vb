@@ -128,6 +128,7 @@ Partial Public Class frmStockColours
             ' of stockVals.
             stockVals.TopLevel = False
             stockVals.Visible = True
+            stockVals.Visible = False   ' (in no parent: unseen, as on Windows)
             stockVals.Dock = DockStyle.Fill
             stockVals.BringToFront()
             stockVals.GridValues.Dock = DockStyle.Fill

@@ -714,6 +714,14 @@ Public Class HrJobs
         Assert.Equal(pages, staff.tabStaff.TabPages.Count)
     End Sub
 
+    ' HR's Staff, once its calendar has loaded, leaves no window of its own on screen (the staff
+    ' roles form the calendar makes in the background stays unseen).
+    <Fact>
+    Public Sub StaffLeavesNoWindowOfItsOwn()
+        StaffList(Nothing)
+        Assert.Empty(Application.OpenForms.OfType(Of frmCustRole)().Where(Function(f) f.Visible AndAlso f.Parent Is Nothing))
+    End Sub
+
     ' The fingerprint reader has no sensor: New Print starts it and no image ever comes, so the
     ' template it saves to the thumb is empty (zeros), which the thumb's column does not take: the
     ' program says so, stops the reader and keeps the member's print row with no thumb.

@@ -135,6 +135,16 @@ Public Class HelpdeskJobs
         Assert.True(rs.EOF)
     End Sub
 
+    ' Report Creation Tool: after a Save As cancelled from the toolbar, the next command (Save As
+    ' again, with a name) still saves.
+    <Fact>
+    Public Sub ReportCreationToolWorksAfterACancelledSaveAs()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.WithDialog(Of frmReportDialog)(Sub() ToolButton(f, "Save As").PerformClick(), Sub(d) d.bttnCancel.PerformClick())
+        Assert.Contains("Report Saved Successfully", SaveAs(f, "Closed jobs"))
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
