@@ -353,8 +353,8 @@ Public Class BetaJobs
         ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
         ' beta form behind the server-name gate, left to its own job)
         s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
-        ' (an invoice value summing the items' type, as Invoice Admin saves it: the CRM edition's Company
-        ' Information has no Invoice Admin page)
+        ' (an invoice value summing the items' type, as Invoice Admin saves it: only Company Information
+        ' opens Invoice Admin, and drops its page in the Help Desk and CRM editions, mySysMenu.vb)
         s.Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
 
         Dim m = SalesOrders()

@@ -237,11 +237,7 @@ Public Class FinanceJobs
         Assert.Contains("|1|WALL500|", lines(1))
     End Sub
 
-    ' What Purchasing needs of its user: purchasing power, given in System Options > Purchase
-    ' Management (Purchasing opens only for a user who has it: the user found by name, Enter, picked
-    ' in the look-up; a credit limit of 5000 and an annual allowance of 50000; Add as New Purchaser,
-    ' Yes), an accounting period; then in Purchasing > Cost Centres an account code added, and it and
-    ' the shipped cost centre assigned to the user; a supplier added in Purchasing > Suppliers (New,
+    ' What Purchasing needs of its user (EnterBuyer); a supplier added in Purchasing > Suppliers (New,
     ' code, name, contact, address and post code; Add New, Yes; its tab closed by a double-click);
     ' then the bought-in stock item the supplier supplies, as Stock Records writes it.
     Private Shared purchasing As Boolean
@@ -250,48 +246,16 @@ Public Class FinanceJobs
         EnterStock()
         If purchasing Then Return
         purchasing = True
-        s.Boxes.Run(Sub() s.Main.bbiSystemOptions.PerformClick())
-        Dim menu = Session.Find(Of mySysMenu)(s.Main.xtcMain.SelectedTabPage)
-        s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
-        Dim p = Session.Find(Of frmPOManage)(menu.xtcSystem.SelectedTabPage)
+        s.EnterBuyer()
         Dim n = s.Boxes.Said.Count
-        p.txtName.Text = "System Adm"
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of frmGridPicker)().FirstOrDefault(Function(x) x.Visible)
-                               If d Is Nothing Then Return
-                               t.Stop()
-                               d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, "Name")) = "System Administrator")
-                               d.btnOK.PerformClick()
-                           End Sub
-        t.Start()
-        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.txtName, {New KeyEventArgs(Keys.Enter)}))
-        t.Stop()
-        p.txtCreditLimit.Text = "5000"
-        p.txtAnnualAllow.Text = "50000"
-        s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
-        s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
         Dim pm = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
-        s.Boxes.Run(Sub() pm.bbiCostCentres.PerformClick())
-        Dim cc = Session.Find(Of frmPOCostCentres)(pm.xtcPurchasing.SelectedTabPage)
-        s.Boxes.Run(Sub() cc.gvStaff.FocusedRowHandle = Enumerable.Range(0, cc.gvStaff.RowCount).Single(Function(i) CStr(cc.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
-        cc.txtAccCode.Text = "4000"
-        cc.txtAccDesc.Text = "Materials"
-        s.Boxes.Run(Sub() cc.btnAddNewAcc.PerformClick())
-        For Each g In {cc.gvCCodes, cc.gvACodes}
-            g.ClearSelection()
-            g.SelectRow(Enumerable.Range(0, g.RowCount).Single(Function(i) CStr(g.GetRowCellValue(i, "Code")) = If(g Is cc.gvCCodes, "GEN", "4000")))
-        Next
-        s.Boxes.Run(Sub() cc.btnAssignCostCode.PerformClick())
-        s.Boxes.Run(Sub() cc.btnAssignAccCode.PerformClick())
-        Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
         s.Boxes.Run(Sub() pm.bbiSupps.PerformClick())
         Dim su = Session.Find(Of frmSupps)(pm.xtcPurchasing.SelectedTabPage)
         s.Boxes.Run(Sub() su.btnReset.PerformClick())
         su.txtSuppCode.Text = "TIMB" : su.txtSuppName.Text = "Timber Co" : su.txtContact1F.Text = "Tom" : su.txtContact1S.Text = "Hall"
         su.txtAdd1.Text = "2 Yard Rd" : su.txtPostCode.Text = "CD3 4EF"
         s.Boxes.Run(Sub() su.btnAddNew.PerformClick())
-        Assert.Equal({"Are you sure you want to Add these New Details?", "Save the New Supplier Details?"}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"Save the New Supplier Details?"}, s.Boxes.Said.Skip(n))
         supplier = CStr(s.Sql("SELECT SYSID FROM s3SUPPLIERS WHERE sCODE = ?", "TIMB").Fields(0).Value)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pm.xtcPurchasing, {EventArgs.Empty})   ' (its tab closed)
         s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", 934008, 934008, "HINGE1", "Soft close hinge", "Hinge", 930001, "False")

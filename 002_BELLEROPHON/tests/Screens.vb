@@ -109,4 +109,40 @@ Public Module Screens
         f.cboxItemHanding.SelectedItem = "U"
         s.Boxes.Run(Sub() f.btnAddItem.PerformClick())
     End Sub
+
+    ' What Purchasing needs of its buyer, the user: purchasing power, given in System Options >
+    ' Purchase Management (Purchasing opens only for a user who has it: the user found by name, Enter,
+    ' picked in the look-up; a credit limit of 5000 and an annual allowance of 50000; Add as New
+    ' Purchaser, Yes), an accounting period (no screen of these editions enters one); then in
+    ' Purchasing > Cost Centres an account code added, and it and the shipped cost centre GEN
+    ' assigned to the user.
+    <Runtime.CompilerServices.Extension>
+    Public Sub EnterBuyer(ByVal s As Session)
+        Dim n = s.Boxes.Said.Count
+        Dim p = s.SysScreen(Of frmPOManage)(Function(m) m.bbiPurchManage)
+        p.txtName.Text = "System Adm"
+        s.WithDialog(Of frmGridPicker)(Sub() Session.Invoke(p.txtName, "OnKeyDown", New KeyEventArgs(Keys.Enter)),
+                                       Sub(d)
+                                           d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, "Name")) = "System Administrator")
+                                           d.btnOK.PerformClick()
+                                       End Sub)
+        p.txtCreditLimit.Text = "5000"
+        p.txtAnnualAllow.Text = "50000"
+        s.Boxes.Run(Sub() p.btnAddNew.PerformClick())
+        s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 934003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
+        Dim pm = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() pm.bbiCostCentres.PerformClick())
+        Dim cc = Session.Find(Of frmPOCostCentres)(pm.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() cc.gvStaff.FocusedRowHandle = Enumerable.Range(0, cc.gvStaff.RowCount).Single(Function(i) CStr(cc.gvStaff.GetRowCellValue(i, "USERID")) = s.Main.UserId.ToString()))
+        cc.txtAccCode.Text = "4000"
+        cc.txtAccDesc.Text = "Materials"
+        s.Boxes.Run(Sub() cc.btnAddNewAcc.PerformClick())
+        For Each g In {cc.gvCCodes, cc.gvACodes}
+            g.ClearSelection()
+            g.SelectRow(Enumerable.Range(0, g.RowCount).Single(Function(i) CStr(g.GetRowCellValue(i, "Code")) = If(g Is cc.gvCCodes, "GEN", "4000")))
+        Next
+        s.Boxes.Run(Sub() cc.btnAssignCostCode.PerformClick())
+        s.Boxes.Run(Sub() cc.btnAssignAccCode.PerformClick())
+        Assert.Equal({"Are you sure you want to Add these New Details?"}, s.Boxes.Said.Skip(n))
+    End Sub
 End Module

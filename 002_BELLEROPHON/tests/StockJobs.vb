@@ -55,17 +55,10 @@ Public Class StockJobs
     ' tomorrow as the date wanted (it refuses a time already past), authorised (Purchase Management,
     ' Authorise PO's), then ordered as My PO's Order marks an order, its lines and the range's stock on
     ' order (ordering needs a printer, a mail server or a fax, which this machine has none of). What
-    ' the screen needs of its buyer (purchasing power on the staff record, an accounting period, an
-    ' account code the user may use) is written as the Finance tests write it, no screen here entering
-    ' it. Gives the order's number.
+    ' the screen needs of its buyer is entered as the Finance tests enter it (EnterBuyer). Gives the
+    ' order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
-        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER WHERE STAFFID = ?", 7984001) = "0" Then
-            s.Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 7984002, 7984001, 5000, 50000, "False")
-            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 7984003, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
-            s.Sql("INSERT INTO s3COSTCENTREUSERS (SYSID, cCOSTCENTREID, cUSERID) VALUES (?, ?, ?)", 7984004, 1, s.Main.UserId)
-            s.Sql("INSERT INTO s3COSTCENTRECODES (SYSID, sACCNO, sACCDESC, bENABLED, bDEFAULT) VALUES (?, ?, ?, ?, ?)", 7984005, "4000", "Materials", "True", "False")
-            s.Sql("INSERT INTO s3COSTCENTRECODEUSERS (SYSID, cACCID, cUSERID) VALUES (?, ?, ?)", 7984006, 7984005, s.Main.UserId)
-        End If
+        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER") = "0" Then s.EnterBuyer()
         If s.Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
             ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
             ' item of each list, Save New), with what its lists need entered on System Options: a sales
@@ -99,52 +92,45 @@ Public Class StockJobs
             Next
             Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
         End If
-        Dim staffId = s.Scalar("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId)
-        Dim no As String = Nothing
-        s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "7984001", s.Main.UserId)
-        Try
-            Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
-            s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
-            Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
-            f.cboxSuppName.SelectedItem = supplierName
-            f.cboxCustName.SelectedItem = "Stock Room"
-            f.txtCode.Text = code
-            f.txtQty.Text = CStr(qty)
-            f.txtCostCentre.Text = "GEN"
-            f.txtAccCode.Text = "4000"
-            f.cboxEmpName.SelectedIndex = 0
-            Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
-            f.txtSuppRef.Text = suppRef
-            f.chkReqDelDate.Checked = True
-            f.dtpReqDelDate.Value = Today.AddDays(1)
-            Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
-            no = s.Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
-            Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
-            ' authorised: the buyer made an authoriser in Purchase Management (once), then Authorise
-            ' PO's, in edit mode (two letters of the password), authorises the order's line
-            s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
-            Dim pm = Session.Find(Of frmPOManage)(menu.xtcPurchasing.SelectedTabPage)
-            s.Boxes.Run(Sub() pm.btnRefresh.PerformClick())
-            Dim user = s.Main.UserId.ToString()
-            If Enumerable.Range(0, pm.gvAuthUsers.RowCount).All(Function(i) CStr(pm.gvAuthUsers.GetRowCellValue(i, "USERID")) <> user) Then
-                s.Boxes.Run(Sub() pm.gvStaff.FocusedRowHandle = Enumerable.Range(0, pm.gvStaff.RowCount).Single(Function(i) CStr(pm.gvStaff.GetRowCellValue(i, "USERID")) = user))
-                Assert.Equal({"Add this staff member as an authorisation user?"}, s.Saying(Sub() pm.btnAddAuth.PerformClick()))
-            End If
-            s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
-            Dim a = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
-            Dim order = a.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = no)
-            Session.Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
-            s.Boxes.Run(Sub() order.Selected = True)
-            Session.Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
-            a.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter1.Text), 1)
-            a.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter2.Text), 1)
-            Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
-            s.Boxes.Run(Sub() a.lviewItems.Items(0).Checked = True)
-            Assert.Empty(s.Saying(Sub() a.rbAuth.Checked = True))
-            Assert.Equal("Y", s.Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
-        Finally
-            s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
-        End Try
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
+        Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
+        f.cboxSuppName.SelectedItem = supplierName
+        f.cboxCustName.SelectedItem = "Stock Room"
+        f.txtCode.Text = code
+        f.txtQty.Text = CStr(qty)
+        f.txtCostCentre.Text = "GEN"
+        f.txtAccCode.Text = "4000"
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        f.txtSuppRef.Text = suppRef
+        f.chkReqDelDate.Checked = True
+        f.dtpReqDelDate.Value = Today.AddDays(1)
+        Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
+        Dim no = s.Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
+        Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
+        ' authorised: the buyer made an authoriser in Purchase Management (once), then Authorise
+        ' PO's, in edit mode (two letters of the password), authorises the order's line
+        s.Boxes.Run(Sub() menu.bbiPurchManage.PerformClick())
+        Dim pm = Session.Find(Of frmPOManage)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() pm.btnRefresh.PerformClick())
+        Dim user = s.Main.UserId.ToString()
+        If Enumerable.Range(0, pm.gvAuthUsers.RowCount).All(Function(i) CStr(pm.gvAuthUsers.GetRowCellValue(i, "USERID")) <> user) Then
+            s.Boxes.Run(Sub() pm.gvStaff.FocusedRowHandle = Enumerable.Range(0, pm.gvStaff.RowCount).Single(Function(i) CStr(pm.gvStaff.GetRowCellValue(i, "USERID")) = user))
+            Assert.Equal({"Add this staff member as an authorisation user?"}, s.Saying(Sub() pm.btnAddAuth.PerformClick()))
+        End If
+        s.Boxes.Run(Sub() menu.bbiAuth.PerformClick())
+        Dim a = Session.Find(Of frmPOAuth)(menu.xtcPurchasing.SelectedTabPage)
+        Dim order = a.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = no)
+        Session.Invoke(a.lviewPOList, "OnGotFocus", EventArgs.Empty)   ' (the user clicks into the list)
+        s.Boxes.Run(Sub() order.Selected = True)
+        Session.Invoke(a.lviewPOList, "OnLostFocus", EventArgs.Empty)
+        a.txtPass1.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter1.Text), 1)
+        a.txtPass2.Text = Mid(LoginTests.FirstPassword, CInt(a.lblLetter2.Text), 1)
+        Assert.Empty(s.Saying(Sub() a.btnEditMode.PerformClick()))
+        s.Boxes.Run(Sub() a.lviewItems.Items(0).Checked = True)
+        Assert.Empty(s.Saying(Sub() a.rbAuth.Checked = True))
+        Assert.Equal("Y", s.Scalar("SELECT pAUTH FROM s3POMAIN WHERE pPONO = ?", no))
         s.Sql("UPDATE s3POMAIN SET pORDERED = 'Y', pORDEREDDATETIME = ?, pSTATUS = 'ORD', pPOORDEREDBY = ? WHERE pPONO = ?", Now.ToString("MM/dd/yyyy HH:mm:ss"), s.Main.UserId, no)
         s.Sql("UPDATE s3POLINE SET pSTATUS = 'ORD' WHERE pPONO = ?", no)
         s.Sql("UPDATE s3STOCKRANGELEVELS SET sONORDER = sONORDER + ? WHERE SYSID IN (SELECT l.SYSID FROM s3STOCKRANGELEVELS l JOIN s3STOCKRANGECOSTING c ON c.sSTOCKID = l.sSTOCKID AND c.sRANGEID = l.sRANGEID JOIN s3POLINE p ON p.pSTOCKCRANGECOSTID = c.SYSID WHERE p.pPONO = ?)", qty, no)
