@@ -47,22 +47,12 @@ Public Class SharedFaults
         Assert.Empty(s.Boxes.Said.Skip(n))
     End Sub
 
-    ' Finance > Purchasing opens its menu for a user whose staff record has purchasing power.
+    ' Finance > Purchasing opens its menu for a user given purchasing power in Purchase Management
+    ' (EnterBuyer opens it, finds its menu and takes no box but Purchase Management's own).
     <Fact>
     Public Sub PurchasingOpensForAUserWithPurchasingPower()
-        Dim staffId = CStr(s.Sql("SELECT STAFFID FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields("STAFFID").Value)
-        s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", "910003", s.Main.UserId)
-        Try
-            s.Sql("INSERT INTO s3PURCHASINGPOWER (SYSID, STAFFID, CREDITLIMIT, ANNUALSPEND, ONSTOP) VALUES (?, ?, ?, ?, ?)", 910004, 910003, 5000, 50000, "False")
-            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, pYEAR, pPERIODNO, pPERIODSTART, pPERIODEND) VALUES (?, ?, ?, ?, ?)", 910005, Today.Year.ToString(), 1, "01/01/" & Today.Year, "12/31/" & Today.Year)
-            Dim n = s.Boxes.Said.Count
-            Dim page = s.OpenBehindGate("Finance", "Purchasing")
-            Assert.Equal("Purchasing", page.Text)
-            Assert.IsType(Of myPurchasingMenu)(page.Controls(0))
-            Assert.Empty(s.Boxes.Said.Skip(n))
-        Finally
-            s.Sql("UPDATE s3STAFF SET STAFFID = ? WHERE USERID = ?", staffId, s.Main.UserId)
-        End Try
+        s.EnterBuyer()
+        Assert.IsType(Of myPurchasingMenu)(s.Main.xtcMain.SelectedTabPage.Controls(0))
     End Sub
 
     ' Manufacturing > Capacity Forecast opens showing four weeks (its weeks editor, a spin editor,
