@@ -131,7 +131,7 @@ Public Class frmHelpDeskHelpMe
                 Next
                 Dim subTable As New DataTable
                 Dim subAdapter As New OleDbDataAdapter(subCmd)
-                subAdapter.Fill(subTable)
+                If Not bFirst Then subAdapter.Fill(subTable)
                 If subTable.Rows.Count > 0 Then
                     For Each subRow As DataRow In subTable.Rows
                         Dim iKey As Long = s3GBCode.GetNewSeed(myDad)

@@ -321,7 +321,7 @@ Public Class frmPerfTarg
             sSQL = "SELECT DIVISION FROM S3STAFF WHERE SYSID = " & iIndivId
             myComm.CommandText = sSQL
             myComm.Connection = myDad.myOleConnection
-            Dim sDivision As String = myComm.ExecuteScalar
+            Dim sDivision As String = s3GBCode.FixNull(myComm.ExecuteScalar)
             For i = 1 To retval
                 ' One row is written per period. PERIOD holds the column position i, not the
                 ' pPERIODNO value read from the database.

@@ -518,6 +518,37 @@ Public Class AnalysisHrItJobs
                      Rows("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push"))
     End Sub
 
+    ' Performance Targets saves an individual's target for a member HR > Staff > New made (who has no
+    ' division) and Staff/Users made a user: the rows carry an empty division.
+    <Fact>
+    Public Sub PerformanceTargetsSavesATargetForAMemberMadeInHR()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnStaff.PerformClick())
+        Dim staff = Session.Find(Of frmHRStaff)(hr)
+        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
+        Assert.Empty(s.Saying(Sub() Session.Find(Of frmHRCalendar)(staff).bttnStaffNew.PerformClick()))
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        d.txtForename.Text = "Hana" : d.txtSurname.Text = "Hired" : d.comboDeptGen.SelectedItem = "Administration"
+        Assert.Empty(s.Saying(Sub() d.bttnApplyGeneral.PerformClick()))
+        Dim u = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
+        s.Boxes.Run(Sub() u.clbFilterOpts.SetItemChecked(2, False)) ' Hide Staff Members with no User Name
+        u.gvStaff.FocusedRowHandle = Enumerable.Range(0, u.gvStaff.RowCount).Single(Function(r) CStr(u.gvStaff.GetRowCellValue(r, "Surname")) = "Hired")
+        s.Boxes.Run(Sub() u.bbiCreateUser.PerformClick())
+        u.txtPassword.Text = "pass" : u.cboxAccess.SelectedItem = "1" : u.cboxCustType.SelectedItem = "System"
+        Assert.Equal("The New User details have been Saved.", s.Saying(Sub() Click(u.btnSaveUser)).Last())
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        f.txtTarName.Text = "Hana push" : f.TextEdit1.Text = "1000"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.cbType.Text = "Individual")
+        s.Boxes.Run(Sub() f.cbSub.Text = "Hana Hired")
+        Assert.Empty(s.Saying(Sub() f.SimpleButton2.PerformClick()))
+        Assert.Equal({"1|", "2|"}, Rows("SELECT PERIOD, DIVISION FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 2 ORDER BY PERIOD", "Hana push"))
+        ' (the user is disabled again: the trial's licence has room for one user besides ADMIN, Carol of the Log jobs)
+        u.chkUserEnabled.Checked = False
+        s.Boxes.Run(Sub() Click(u.btnUpdateUser))
+    End Sub
+
     ' Performance Targets saves a target of type Division, the type it opens on, for a division
     ' entered under Divisions/Customer Types: a row a period.
     <Fact>

@@ -471,12 +471,7 @@ Public Class SystemOptionsJobs
     ' job is logged with what was entered, and the user is told its number.
     <Fact>
     Public Sub HelpMeLogsAHelpDeskRequest()
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Desk" OrElse t.Text = "Help Me").ToList()
-            p.Dispose()
-        Next
-        Dim cs = Session.Find(Of frmCustServ)(s.Open("Help Desk", "Help Desk"))
-        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
-        Dim admin = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        Dim admin = HelpDeskMaintenance()
         Dim said As New List(Of String)
         For Each field In {({"Room", "Text", ""}), ({"Printer", "Single Selection", "Laser"}), ({"Software", "Multiple Selection", "Word"})}
             admin.txtNewType.Text = field(0)
@@ -508,6 +503,34 @@ Public Class SystemOptionsJobs
         Assert.Equal({"Laser=", "Room=B12", "Word="}, entered)
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERMESSAGES WHERE SENTTO = ? AND MESSAGE = ?", s.Main.UserId, "Job No " & CStr(job.Fields("iJOBNO").Value) & " has been logged for you and will be Assigned and Prioritised shortly."))
     End Sub
+
+    ' Help Me's HelpDesk request for a department with no fields (Administration's removed on Help
+    ' Desk's Maintenance page): the job is logged, and the user is told its number.
+    <Fact>
+    Public Sub HelpMeLogsARequestForADepartmentWithoutFields()
+        Dim admin = HelpDeskMaintenance()
+        For i = 1 To admin.listboxRemove.ItemCount
+            admin.listboxRemove.SelectedIndex = 0
+            s.Boxes.Run(Sub() Session.Click(admin.bttnRemove))
+        Next
+        Dim f = Session.Find(Of frmHelpDeskHelpMe)(s.OpenBehindGate("User Options", "Help Me"))
+        f.ComDept.SelectedItem = "Administration"
+        Assert.Empty(f.flowTypes.Controls)
+        f.txtNotes.Text = "Screen flickers"
+        Assert.Equal({"Send this Request?", "Error sending Email.", "Request logged"}, s.Saying(Sub() Session.Click(f.btnSendRequest)))
+        Dim job = s.Sql("SELECT iJOBNO FROM agHELPDESKJOBS WHERE sNOTES LIKE ?", "%Screen flickers%")
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERMESSAGES WHERE SENTTO = ? AND MESSAGE = ?", s.Main.UserId, "Job No " & CStr(job.Fields("iJOBNO").Value) & " has been logged for you and will be Assigned and Prioritised shortly."))
+    End Sub
+
+    ' Help Desk's Maintenance page, opened afresh (and Help Me closed).
+    Private Function HelpDeskMaintenance() As frmCustServAdmin
+        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Desk" OrElse t.Text = "Help Me").ToList()
+            p.Dispose()
+        Next
+        Dim cs = Session.Find(Of frmCustServ)(s.Open("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Return DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+    End Function
 
     ' Runs a control's On... method, as the control does on the user's key or click.
     Private Shared Sub Invoke(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
