@@ -25,6 +25,35 @@ Public MustInherit Class AnalysisHrItSteps
         Return l
     End Function
 
+    ' The staff screen's calendar, as HR's Staff button shows it: its staff list page chosen and the
+    ' list filled afresh (Clear), with what the earlier jobs added.
+    Protected Function StaffList(ByRef staff As frmHRStaff) As frmHRCalendar
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnStaff.PerformClick())
+        staff = Session.Find(Of frmHRStaff)(hr)
+        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
+        Dim cal = Session.Find(Of frmHRCalendar)(staff)
+        Assert.Empty(s.Saying(Sub() cal.bttnClear.PerformClick()))
+        Return cal
+    End Function
+
+    ' A new member of staff, as HR's staff screen makes one: New, the names and a department, Apply
+    ' (the ID box left empty, as it may be), then the page closed (a double-click on its tab). Gives
+    ' the member's details screen.
+    Protected Function NewStaff(ByVal forename As String, ByVal surname As String) As frmHRStaffDetail
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Assert.Empty(s.Saying(Sub() cal.bttnStaffNew.PerformClick()))
+        Assert.Equal("New", staff.tabStaff.SelectedTabPage.Text)
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        d.txtForename.Text = forename
+        d.txtSurname.Text = surname
+        d.comboDeptGen.SelectedItem = "Administration"
+        Assert.Empty(s.Saying(Sub() d.bttnApplyGeneral.PerformClick()))
+        Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
+        Return d
+    End Function
+
     ' Opens a job afresh: its tab (the program keeps one of each) is closed first.
     Protected Function OpenFresh(ByVal group As String, ByVal item As String, ByVal title As String) As DevExpress.XtraTab.XtraTabPage
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = title).ToList()
@@ -523,14 +552,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub PerformanceTargetsSavesATargetForAMemberMadeInHR()
         AddPeriods("s3ACCOUNTPERIODS", 970000)
-        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
-        s.Boxes.Run(Sub() hr.barbttnStaff.PerformClick())
-        Dim staff = Session.Find(Of frmHRStaff)(hr)
-        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
-        Assert.Empty(s.Saying(Sub() Session.Find(Of frmHRCalendar)(staff).bttnStaffNew.PerformClick()))
-        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
-        d.txtForename.Text = "Hana" : d.txtSurname.Text = "Hired" : d.comboDeptGen.SelectedItem = "Administration"
-        Assert.Empty(s.Saying(Sub() d.bttnApplyGeneral.PerformClick()))
+        NewStaff("Hana", "Hired")
         Dim u = s.SysScreen(Of frmStaffAndUser)(Function(m) m.bbiStaff)
         s.Boxes.Run(Sub() u.clbFilterOpts.SetItemChecked(2, False)) ' Hide Staff Members with no User Name
         u.gvStaff.FocusedRowHandle = Enumerable.Range(0, u.gvStaff.RowCount).Single(Function(r) CStr(u.gvStaff.GetRowCellValue(r, "Surname")) = "Hired")
@@ -648,39 +670,10 @@ Public Class HrJobs
         MyBase.New(s, out)
     End Sub
 
-    ' The staff screen's calendar, as HR's Staff button shows it: its staff list page chosen and the
-    ' list filled afresh (Clear), with what the earlier jobs added.
-    Private Function StaffList(ByRef staff As frmHRStaff) As frmHRCalendar
-        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
-        s.Boxes.Run(Sub() hr.barbttnStaff.PerformClick())
-        staff = Session.Find(Of frmHRStaff)(hr)
-        staff.tabStaff.SelectedTabPage = staff.tabpageSelectStaff
-        Dim cal = Session.Find(Of frmHRCalendar)(staff)
-        Assert.Empty(s.Saying(Sub() cal.bttnClear.PerformClick()))
-        Return cal
-    End Function
-
     ' Focuses a member of staff on the list by name.
     Private Shared Sub Choose(ByVal cal As frmHRCalendar, ByVal name As String)
         cal.gridViewStaff.FocusedRowHandle = Enumerable.Range(0, cal.gridViewStaff.RowCount).Single(Function(r) CStr(cal.gridViewStaff.GetRowCellValue(r, "Name")) = name)
     End Sub
-
-    ' A new member of staff, as HR's staff screen makes one: New, the names and a department, Apply
-    ' (the ID box left empty, as it may be), then the page closed (a double-click on its tab). Gives
-    ' the member's details screen.
-    Private Function NewStaff(ByVal forename As String, ByVal surname As String) As frmHRStaffDetail
-        Dim staff As frmHRStaff = Nothing
-        Dim cal = StaffList(staff)
-        Assert.Empty(s.Saying(Sub() cal.bttnStaffNew.PerformClick()))
-        Assert.Equal("New", staff.tabStaff.SelectedTabPage.Text)
-        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
-        d.txtForename.Text = forename
-        d.txtSurname.Text = surname
-        d.comboDeptGen.SelectedItem = "Administration"
-        Assert.Empty(s.Saying(Sub() d.bttnApplyGeneral.PerformClick()))
-        Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
-        Return d
-    End Function
 
     ' HR's staff screen makes a new member of staff: New then Apply writes the member, their HR
     ' details (no ID entered) and their first week's hours, and puts them on the staff list.

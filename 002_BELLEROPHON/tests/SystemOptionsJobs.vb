@@ -134,10 +134,7 @@ Public Class SystemOptionsJobs
     ' login; it is then changed back, for the other tests' logins.
     <Fact>
     Public Sub HelpMeChangesThePassword()
-        For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Me").ToList()
-            p.Dispose()
-        Next
-        Dim f = Session.Find(Of frmHelpMe)(s.OpenBehindGate("User Options", "Help Me"))
+        Dim f = Session.Find(Of frmHelpMe)(s.OpenFresh("User Options", "Help Me"))
         For Each password In {"n3wPass", LoginTests.FirstPassword}
             f.txtPass1.Text = password
             f.txtPass2.Text = password
