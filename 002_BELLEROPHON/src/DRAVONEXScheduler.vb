@@ -206,10 +206,10 @@ Partial Public Class DRAVONEXScheduler
     End Sub
 
     ''' <summary>
-    ''' Going back a day from Date.MinValue makes AddDays throw ArgumentOutOfRangeException.
+    ''' Going back a day stops at Date.MinValue, where AddDays would throw ArgumentOutOfRangeException.
     ''' </summary>
     Private Sub BtnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrev.Click
-        StartDate = StartDate.AddDays(-1)
+        If StartDate >= Date.MinValue.AddDays(1) Then StartDate = StartDate.AddDays(-1)
         updateDate()
     End Sub
 
@@ -279,16 +279,16 @@ Partial Public Class DRAVONEXScheduler
     Private Sub Genlvl1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) _
     Handles GridView1.FocusedRowChanged, GridView2.FocusedRowChanged, GridView3.FocusedRowChanged, GridView4.FocusedRowChanged, _
             GridView5.FocusedRowChanged, GridView6.FocusedRowChanged, GridView7.FocusedRowChanged
-        ' If a cell value is Nothing, ToString throws and the exception is swallowed, so
-        ' MemoDetails keeps its previous text.
+        ' If a cell value is Nothing, it is shown as an empty string, so
+        ' MemoDetails always reflects the focused row.
         Try
             Select Case detailLvl
                 Case "LOW"
-                    Me.MemoDetails.Text = sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc).ToString
+                    Me.MemoDetails.Text = Convert.ToString(sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc))
                 Case "MED"
-                    Me.MemoDetails.Text = Lvl1Name + ": " + sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc).ToString
+                    Me.MemoDetails.Text = Lvl1Name + ": " + Convert.ToString(sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc))
                 Case "HIGH"
-                    Me.MemoDetails.Text = Lvl1Name + ": " + sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc).ToString + ", Number: " + sender.GetRowCellValue(e.FocusedRowHandle, "ssysmachinegroups").ToString
+                    Me.MemoDetails.Text = Lvl1Name + ": " + Convert.ToString(sender.GetRowCellValue(e.FocusedRowHandle, Lvl1Desc)) + ", Number: " + Convert.ToString(sender.GetRowCellValue(e.FocusedRowHandle, "ssysmachinegroups"))
                 Case Else
                     Me.BarStaticItem2.Caption = "Load dataset"
             End Select
