@@ -37,6 +37,7 @@ Partial Class frmCRMFLOW
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(608, 515)
+        Me.Controls.Add(Me.LayoutControl1)
         Me.LookAndFeel.SkinName = "Money Twins"
         Me.Name = "frmCRMFLOW"
         Me.Text = "frmCRMFLOW"
