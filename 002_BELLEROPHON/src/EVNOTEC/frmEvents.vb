@@ -103,10 +103,11 @@ Public Class frmEvents
 
         If Not rs.EOF Then
             rs.MoveFirst()
-            Return CInt(rs.Fields(idField).Value)
+            getID = CInt(rs.Fields(idField).Value)
         Else
-            Return 0
+            getID = 0
         End If
+        rs.Close()
     End Function
     Public Sub assignTasktoNewEvent(ByVal eventName As String, ByVal taskName As String, ByVal iChildID As Integer, ByVal iRoleID As Integer, ByVal input As String)
         'assign task to a new event - just created
@@ -128,13 +129,14 @@ Public Class frmEvents
         deleteCommand.CommandText = deleteString
 
         Try
+            deleteCommand.ExecuteNonQuery()
         Catch ex As Exception
             cMsgBoxOK("OK", "Error deleting from TaskEvents table.", "Error", True, True)
         End Try
 
         Dim iNewTaskEventId As Integer = GetNewSeed(myDad)
 
-        Dim insertString As String = "Insert into agTaskEvents (sysTaskEventID, sysEventID, sysTaskID, sysChildID, sysParentID, iRoleID) Values (" & iNewTaskEventId & "," & iEventID & "," & iTaskID & ", 0, 0, 0)"
+        Dim insertString As String = "Insert into agTaskEvents (sysTaskEventID, sysEventID, sysTaskID, sysChildID, sysParentID, iRoleID) Values (" & iNewTaskEventId & "," & iEventID & "," & iTaskID & ", " & iChildID & ", 0, " & iRoleID & ")"
         Dim command As New OleDb.OleDbCommand
         command.Connection = myDad.myOleConnection
         command.CommandText = insertString
@@ -261,6 +263,7 @@ Public Class frmEvents
                 rs.MoveNext()
             End While
         End If
+        rs.Close()
     End Sub
     Public Sub loadGrid(ByVal clause As String)
         'populate events grid
@@ -359,7 +362,7 @@ Public Class frmEvents
                 Select Case eventType
                     Case "s3POMAIN"
                         secondClause = " and sTaskType = 'Purchase Order'"
-                    Case "s3ORDER"
+                    Case "s3ORDERS"
                         secondClause = " and sTaskType = 'Order'"
                     Case "s3CUSTOMER"
                         secondClause = " and sTaskType = 'Customer'"
@@ -379,7 +382,9 @@ Public Class frmEvents
                     rs3.MoveFirst()
                     While Not rs3.EOF
                         index = ListBoxControl2.Items.IndexOf(rs3.Fields("sTaskName").Value)
-                        Me.ListBoxControl2.SetSelected(index, True)
+                        If index >= 0 Then
+                            Me.ListBoxControl2.SetSelected(index, True)
+                        End If
                         rs3.MoveNext()
                     End While
                 Else
@@ -466,11 +471,11 @@ Public Class frmEvents
                 audit(myDad.UserId, "agTriggerInfo", "delete", iEventID, myDad)
                 audit(myDad.UserId, "agTaskEvents", "delete", iEventID, myDad)
                 audit(myDad.UserId, "agEvents", "delete", iEventID, myDad)
+                Me.LabelControl13.Text = "The event " & Me.txtEventName.Text.ToUpper & " and the associated trigger " & Me.txtTrigName.Text.ToUpper & " has been removed."
             Catch ex As Exception
                 cMsgBoxOK("OK", "Error removing event, please check that you have permissions to remove a trigger from the database.", "Error", True, True)
 
             End Try
-            Me.LabelControl13.Text = "The event " & Me.txtEventName.Text.ToUpper & " and the associated trigger " & Me.txtTrigName.Text.ToUpper & " has been removed."
             SimpleButton3.Enabled = False
             SimpleButton5.Enabled = False
             SimpleButton6.Enabled = False
@@ -488,31 +493,6 @@ Public Class frmEvents
         Return "'" & Replace(value, "'", "''") & "'"
     End Function
     Public Sub createTriggerEvent(ByVal operation As String)
-        If operation = "update" Then
-            'delete old trigger
-            Dim deleteCommand As New OleDb.OleDbCommand
-            deleteCommand.Connection = myDad.myOleConnection
-            Dim delString As String = "Drop Trigger " & QuoteSqlName(triggerName) & ";"
-            Dim iDelID As Integer = getID("agtriggerinfo", "striggername", triggerName, "systriggerID")
-
-            deleteCommand.CommandText = delString
-            Try
-                deleteCommand.ExecuteScalar()
-                audit(myDad.UserId, "agtriggerInfo", "update", iDelID, myDad)
-                delString = "Delete from agEvents where syseventid = " & iEventID & ";"
-                delString = delString & " Delete from agTaskEvents where sysEventID = " & iEventID & ";"
-                delString = delString & " delete from agtriggerinfo where systriggerid = " & iDelID & ";"
-                deleteCommand.CommandText = delString
-                deleteCommand.ExecuteScalar()
-
-            Catch ex As Exception
-                cMsgBoxOK("OK", "Error updating event, please check you have permissions to update triggers in the database.", "Error", True, True)
-                Exit Sub
-            End Try
-
-
-        End If
-
         'create event and trigger required
         Dim sTable As String = Me.cbTable.Text
 
@@ -567,6 +547,31 @@ Public Class frmEvents
         If Me.ListBoxControl2.SelectedItems.Count = 0 Then
             cMsgBoxOK("OK", "You haven't chosen any tasks for the event.", "No Tasks Selected", True, True)
         Else
+            If operation = "update" Then
+                'delete old trigger
+                Dim deleteCommand As New OleDb.OleDbCommand
+                deleteCommand.Connection = myDad.myOleConnection
+                Dim delString As String = "Drop Trigger " & QuoteSqlName(triggerName) & ";"
+                Dim iDelID As Integer = getID("agtriggerinfo", "striggername", triggerName, "systriggerID")
+
+                deleteCommand.CommandText = delString
+                Try
+                    deleteCommand.ExecuteScalar()
+                    audit(myDad.UserId, "agtriggerInfo", "update", iDelID, myDad)
+                    delString = "Delete from agEvents where syseventid = " & iEventID & ";"
+                    delString = delString & " Delete from agTaskEvents where sysEventID = " & iEventID & ";"
+                    delString = delString & " delete from agtriggerinfo where systriggerid = " & iDelID & ";"
+                    deleteCommand.CommandText = delString
+                    deleteCommand.ExecuteScalar()
+
+                Catch ex As Exception
+                    cMsgBoxOK("OK", "Error updating event, please check you have permissions to update triggers in the database.", "Error", True, True)
+                    Exit Sub
+                End Try
+
+
+            End If
+
             Dim sType As String = cbType.Text
             Dim bOK As Boolean = True
 
@@ -585,7 +590,7 @@ Public Class frmEvents
                 End If
 
                 If InStr(cbType.Text, " ") Then
-                    sType = Replace(cbType.Text, " ", "")
+                    sType = Replace(sType, " ", "")
                 End If
 
                 If cbTable.Text = "s3ORDERS" And cbOrderMonitor.Text = "New Order" Then
@@ -764,6 +769,7 @@ Public Class frmEvents
                                     trigString = trigString & "Declare @typeID as int" & Environment.NewLine
                                     trigString = trigString & "Declare @custType as int" & Environment.NewLine
                                     trigString = trigString & "SELECT @ordID = DELETED .sysid, @custID = DELETED .CUSTID, @typeID = DELETED ." & tableField & " from DELETED" & Environment.NewLine
+                                    trigString = trigString & " set @custType = (SELECT Type from s3Customer WHERE sysID = @custID) " & Environment.NewLine
                                     trigString = trigString & " set @colName = (select column_name from information_schema.columns " & Environment.NewLine
                                     trigString = trigString & " where table_name = '" & cbTable.Text & "' and ordinal_position = 1) " & Environment.NewLine
                                     trigString = trigString & " INSERT INTO s3Seed (sIDDate,sIDTime) VALUES (getdate(), getDate()) " & Environment.NewLine
