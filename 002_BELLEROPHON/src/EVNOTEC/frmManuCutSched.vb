@@ -228,6 +228,7 @@ Partial Public Class frmManuCutSched
             tbFriCap.Text = ((CInt(tbDailyCap.Text) / cnt)).ToString
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
