@@ -189,6 +189,7 @@ Partial Public Class frmStockColours
 
             Catch ex As Exception
             End Try
+            rsStock.Close()
 
             ' The barcode encodes the SYSID of the s3STOCKLEVELS row for this stock and colour,
             ' found through the S3STOCKCOLOURS SYSID in the subquery.
@@ -341,7 +342,7 @@ Partial Public Class frmStockColours
 
             If sCMD.RecordCount > 0 Then
                 sCMD.MoveFirst()
-                txtColourLocation.Text = CDbl(txtColourLocation.Text) + 1
+                txtColourLocation.Text = Val(txtColourLocation.Text) + 1
                 txtColourLevAtLoc.Text = sCMD.Fields("sNOATLOCATION").Value.ToString
                 locationID = sCMD.Fields("SYSID").Value.ToString
                 sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & sCMD.Fields("sLOCATIONID").Value.ToString
