@@ -343,6 +343,8 @@ Partial Public Class frmStockRecordsNew
                                 If cMsgBox("Yes", "No", "Are you sure you want to import the item '" + rbTxtDPower.EditValue + "' from Draw Power? ", "Confirm Import", False, False) = 1 Then
                                     frmDetails.ImportItem(tblRS)
                                 Else
+                                    tblRS.Close()
+                                    tblCN.Close()
                                     Exit Sub
                                 End If
                             Else
@@ -352,6 +354,7 @@ Partial Public Class frmStockRecordsNew
                             MsgBox("Error " & Ex.ToString, MsgBoxStyle.Critical)
                         End Try
 
+                        If tblRS.State = ADODB.ObjectStateEnum.adStateOpen Then tblRS.Close()
                         tblCN.Close()
                     Else
                         'Create message saying DRAW POWER is not setup on this system
