@@ -88,7 +88,7 @@ Partial Public Class frmSalesOrdsNew
         Else
             dSELECTDATE = dSELECTDATE.AddDays(iProDays * 7)
         End If
-        Dim dReqDATE As Date = dSELECTDATE.AddDays(iMaxLeadTime + iMaxLeadWeeks)
+        Dim dReqDATE As Date = iBUILDDATE.AddDays(iMaxLeadTime + iMaxLeadWeeks)
         'Now sDELDATE should be the greater of dSELECTDATE and dREQDATE
         If dReqDATE > dSELECTDATE Then dSELECTDATE = dReqDATE
 
@@ -385,7 +385,7 @@ Partial Public Class frmSalesOrdsNew
 
         End Try
 
-        Return sQURY
+        Return CInt(Val(sQURY))
 
     End Function
 
@@ -397,7 +397,7 @@ Partial Public Class frmSalesOrdsNew
             myRs.MoveFirst()
             Do While Not myRs.EOF
                 Dim myCUTDATES As ADODB.Recordset = GetData("s3CUTPLAN", "*", "COLOUR=" & myRs.Fields("sCARCASS").Value.ToString)
-                myCUTDATES.MoveFirst()
+                If Not myCUTDATES.EOF Then myCUTDATES.MoveFirst()
                 Do While Not myCUTDATES.EOF
                     If myCUTDATES.Fields("DAYOFWEEK").Value.ToString > iDAYNO Then iDAYNO = myCUTDATES.Fields("DAYOFWEEK").Value.ToString
                     myCUTDATES.MoveNext()
@@ -473,7 +473,7 @@ Partial Public Class frmSalesOrdsNew
             myCOM.CommandText = myCapSQL
 
             iCount = myCOM.ExecuteScalar()
-            If iCount + myOrdUnits > GetFullCap() Then
+            If iCount > 0 AndAlso iCount + myOrdUnits > GetFullCap() Then
 
                 myNEwDate = myNEwDate.AddDays(7)
                 dWeekStart = dWeekStart.AddDays(7)

@@ -235,7 +235,7 @@ Partial Public Class frmSalesNew
             myCom.Connection = myDad.myOleConnection
             myCom.CommandText = String.Concat(mySQL)
             iNumOrders = myCom.ExecuteScalar
-            If (iNumOrders + myOrdUnits) > GetFullCap() Then
+            If iNumOrders > 0 AndAlso (iNumOrders + myOrdUnits) > GetFullCap() Then
                 CheckCapacity = CheckCapacity.AddDays(7)
                 myWeekStart = myWeekStart.AddDays(7)
                 myMaxDate = myMaxDate.AddDays(7)

@@ -397,7 +397,7 @@ Partial Public Class frmSalesNew
         Catch ex As Exception
 
         End Try
-        Return sWEEKS
+        Return CInt(Val(sWEEKS))
     End Function
 
     ''' <summary>
@@ -417,7 +417,7 @@ Partial Public Class frmSalesNew
 
                 oRs1 = GetData("s3CUTPLAN", "*", "COLOUR=" & oRs.Fields("sCARCASS").Value.ToString)
 
-                oRs1.MoveFirst()
+                If Not oRs1.EOF Then oRs1.MoveFirst()
                 Do Until oRs1.EOF
 
                     ' The string field is converted for a numeric compare.
