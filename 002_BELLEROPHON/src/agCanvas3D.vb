@@ -345,7 +345,7 @@ Public Class agCanvas3D
             f.Unproject(myDevice.Viewport, myDevice.Transform.Projection, myDevice.Transform.View, matID)
 
             f.Subtract(s)
-            Dim a As Vector3 = Vector3.Subtract(f, s)
+            Dim a As Vector3 = f
 
 
             Dim myInfo As New IntersectInformation
@@ -454,11 +454,14 @@ Public Class agCanvas3D
     ''' </summary>
     Public Function CreateABox(ByVal l As Double, ByVal w As Double, ByVal h As Double, ByVal myBox As PartData) As Mesh
         Dim x As Mesh = Mesh.Box(myDevice, l, w, h)
+        Dim result As Mesh
         If Texturedb Then
-            Return TexturedBox(x, myBox.Col1, myBox.Col2)
+            result = TexturedBox(x, myBox.Col1, myBox.Col2)
         Else
-            Return ColouredBox(x, myBox.Col1, myBox.Col2)
+            result = ColouredBox(x, myBox.Col1, myBox.Col2)
         End If
+        x.Dispose()
+        Return result
 
     End Function
     ''' <summary>
@@ -602,6 +605,7 @@ Public Class agCanvas3D
                     End If
                     If RenderType Then
 
+                        If Not myProducts(iCount).myParts(jCount).mMesh Is Nothing Then myProducts(iCount).myParts(jCount).mMesh.Dispose()
                         myProducts(iCount).myParts(jCount).mMesh = CreateABox(l, h, w, myProducts(iCount).myParts(jCount))
 
                     End If
@@ -723,7 +727,7 @@ Public Class agCanvas3D
 
             Dim myFont As New System.Drawing.Font("Tahoma", CType(recSize * 1.2, Single), FontStyle.Bold, GraphicsUnit.Pixel)
 
-            e.Graphics.DrawString(myP.PartNo, myFont, New SolidBrush(Color.DarkGreen), 0, 0)
+            e.Graphics.DrawString(myP.PartNo, myFont, Brushes.DarkGreen, 0, 0)
 
             Dim i As Integer
             For i = 0 To myP.myParts.Length - 1
@@ -759,15 +763,21 @@ Public Class agCanvas3D
                 e.Graphics.DrawString(sfont, brFont2, myBrush, CType(xx + (sNo / 2), Single), CType(yy, Single))
 
                 If myP.myParts(i).sPos.Slotlab <> "@@" Then
-                    e.Graphics.DrawString(myP.myParts(i).sPos.Slotlab, brFont, New SolidBrush(Color.DarkBlue), CType(xx + (sNo / 2), Single), CType(yy + rh, Single))
+                    e.Graphics.DrawString(myP.myParts(i).sPos.Slotlab, brFont, Brushes.DarkBlue, CType(xx + (sNo / 2), Single), CType(yy + rh, Single))
                 End If
                 If myP.myParts(i).sPos.TierLab <> "@@" Then
                     ' Tier labels are placed at -StarStack, not at the part's own Z.
                     xx = xMult * zMul / 2 + (-myP.myParts(i).sPos.StarStack * xMult)
 
-                    e.Graphics.DrawString(myP.myParts(i).sPos.TierLab, brFont, New SolidBrush(Color.DarkRed), CType(xx + rw, Single), CType(yy + (rh / 2 - sNo / 2), Single))
+                    e.Graphics.DrawString(myP.myParts(i).sPos.TierLab, brFont, Brushes.DarkRed, CType(xx + rw, Single), CType(yy + (rh / 2 - sNo / 2), Single))
                 End If
+                PEN1.Dispose()
+                brFont.Dispose()
+                brFont2.Dispose()
+                myBrush.Dispose()
+                partbrush.Dispose()
             Next
+            myFont.Dispose()
 
         Catch ex As Exception
 
@@ -781,6 +791,9 @@ Public Class agCanvas3D
     ''' </summary>
     Private Sub Render2D()
         Try
+            Do While my2Dpanel.Controls.Count > 0
+                my2Dpanel.Controls(0).Dispose()
+            Loop
             my2Dpanel.Controls.Clear()
             Dim i As Short
             For i = 0 To myProducts.Length - 1
@@ -951,6 +964,7 @@ Public Class agCanvas3D
                                         myGrafix.DrawImage(img, 0, 0, myGrafix.VisibleClipBounds.Width, myGrafix.VisibleClipBounds.Height)
 
                                     End If
+                                    img.Dispose()
                                     ' The part number goes at 9/16 of the width and 5/12 of the
                                     ' height; the side label goes lower, at 7/12.
                                     myLeft = myGrafix.VisibleClipBounds.Width * 0.5625
@@ -984,7 +998,10 @@ Public Class agCanvas3D
                                     myNo &= " FROM         agSTOCKSTRUCTURE INNER JOIN"
                                     myNo &= " agROUTETYPETYPES ON agSTOCKSTRUCTURE.RouteCode = agROUTETYPETYPES.SYSROUTETYPETYPES"
                                     myNo = myNo & " WHERE SSTOCKID = " & mastStockID & " AND SIDENUMBER = " & myProducts(i).myParts(j).sPos.faceNum
-                                    Dim myRoute As Integer = GetID("SYSROUTETYPETYPES", "AGROUTETYPETYPES", "ROUTENAME = '" & myStockStruc.ucStockStructCont.cbWorkType.Text.Replace("'", "''") & "'", myDadMain)
+                                    Dim myRoute As Integer = 0
+                                    If Not myStockStruc.ucStockStructCont Is Nothing Then
+                                        myRoute = GetID("SYSROUTETYPETYPES", "AGROUTETYPETYPES", "ROUTENAME = '" & myStockStruc.ucStockStructCont.cbWorkType.Text.Replace("'", "''") & "'", myDadMain)
+                                    End If
                                     If myRoute > 0 Then
                                         myNo = myNo & " AND ROUTECODE = " & myRoute
                                     End If
@@ -1114,6 +1131,7 @@ Public Class agCanvas3D
         indexes(0) = box.NumberFaces * 3
         Dim ind() As Short = box.LockIndexBuffer(GetType(Short), LockFlags.None, indexes)
         clonedBox.IndexBuffer.SetData(ind, 0, LockFlags.None)
+        box.UnlockIndexBuffer()
 
         Return clonedBox
     End Function
@@ -1261,7 +1279,10 @@ Public Class agCanvas3D
             ' A route picked in the work-type box limits the lines to that route. When the lookup
             ' gives no positive id, lines of every route are drawn. Quotes in the name are doubled
             ' so it stays one SQL string literal.
-            Dim myRoute As Integer = FixNullInt(GetID("SYSROUTETYPETYPES", "AGROUTETYPETYPES", "ROUTENAME = '" & myStockStruc.ucStockStructCont.cbWorkType.Text.Replace("'", "''") & "'", myDadMain))
+            Dim myRoute As Integer = 0
+            If Not myStockStruc.ucStockStructCont Is Nothing Then
+                myRoute = FixNullInt(GetID("SYSROUTETYPETYPES", "AGROUTETYPETYPES", "ROUTENAME = '" & myStockStruc.ucStockStructCont.cbWorkType.Text.Replace("'", "''") & "'", myDadMain))
+            End If
             If myRoute > 0 Then
                 myNoS = myNoS & " AND ROUTECODE = " & myRoute
             End If
@@ -1601,6 +1622,7 @@ Public Class agCanvas3D
         ' source mesh's triangles.
         Dim ind() As Short = box.LockIndexBuffer(instan.GetType, LockFlags.None, verticeIndexes)
         clonedBox.IndexBuffer.SetData(ind, 0, LockFlags.None)
+        box.UnlockIndexBuffer()
         Return clonedBox
     End Function
     Public Sub EmergencyFinalize()
@@ -1697,7 +1719,7 @@ Public Class agCanvas3D
         ' Each wheel notch usually reports a Delta of 120, so one notch moves the zoom by 120.
         ' Wheel forward lowers the value, which brings the view closer. The result must stay
         ' inside sbZoom's Minimum..Maximum, or the scroll bar throws.
-        sbZoom.Value = sbZoom.Value - e.Delta
+        sbZoom.Value = Math.Max(sbZoom.Minimum, Math.Min(sbZoom.Maximum, sbZoom.Value - e.Delta))
     End Sub
 
     ''' <summary>
@@ -2074,13 +2096,14 @@ Public Class agCanvas3D
         If Not myItems.EOF Then
             myItems.MoveFirst()
             handingList = FixNull(myItems.Fields("hCODE").Value)
+            myItems.MoveNext()
             While Not myItems.EOF
                 handingList &= ", " & FixNull(myItems.Fields("hCODE").Value)
                 myItems.MoveNext()
             End While
         End If
         myItems.Close()
-
+        Return handingList
     End Function
 
     Public Sub setPosition(ByVal partCount As Integer, ByVal xPos As Integer, ByVal yPos As Integer, ByVal zPos As Integer)
@@ -2209,7 +2232,11 @@ Public Class agCanvas3D
                 End If
             End If
             ' An item whose three sizes are all zero stops here, before any device is made.
-            If mOLW + MOBW + MOBH = 0 Then Exit Sub ' Prevent blankies
+            If mOLW + MOBW + MOBH = 0 Then ' Prevent blankies
+                itemRecord2.Close()
+                itemRecord1.Close()
+                Exit Sub
+            End If
             itemRecord2.Close()
 
             Dim sideIndex As Integer = 0
@@ -2266,13 +2293,13 @@ Public Class agCanvas3D
                                     myProducts(0).myParts(partCount).sPos.Y = 0
                                     myProducts(0).myParts(partCount).sPos.Z = MOBH / 2
                                 ElseIf FixNull(itemRecord1.Fields("HCODE").Value) = "R" Then
-                                    myProducts(0).myParts(partCount).sPos.X = 0
+                                    myProducts(0).myParts(partCount).sPos.X = mOLW / 4
                                     myProducts(0).myParts(partCount).sPos.Y = 0
-                                    myProducts(0).myParts(partCount).sPos.Z = MOBH
+                                    myProducts(0).myParts(partCount).sPos.Z = MOBH / 2
                                 ElseIf FixNull(itemRecord1.Fields("HCODE").Value) = "L" Then
-                                    myProducts(0).myParts(partCount).sPos.X = 0
+                                    myProducts(0).myParts(partCount).sPos.X = -mOLW / 4
                                     myProducts(0).myParts(partCount).sPos.Y = 0
-                                    myProducts(0).myParts(partCount).sPos.Z = MOBH
+                                    myProducts(0).myParts(partCount).sPos.Z = MOBH / 2
 
                                 End If
 
@@ -2370,20 +2397,20 @@ Public Class agCanvas3D
                                     Else
                                         ' Shorter parts step along Z by MOBH / (2 × myCount). With
                                         ' MOBH 600 and three parts, the first goes to 100, the
-                                        ' second to -200 and the third to -300.
+                                        ' second to 0 and the third to -300.
                                         If sideIndex = 1 Then
                                             myProducts(0).myParts(partCount).sPos.X = (mOLW / 2)
                                             myProducts(0).myParts(partCount).sPos.Y = 0
                                             myProducts(0).myParts(partCount).sPos.Z = MOBH / (myCount * 2)
-                                        ElseIf sideIndex < Math.Ceiling(sideIndex / myCount) Then
+                                        ElseIf sideIndex < Math.Ceiling(myCount / 2) Then
                                             myProducts(0).myParts(partCount).sPos.X = (mOLW / 2)
                                             myProducts(0).myParts(partCount).sPos.Y = 0
                                             myProducts(0).myParts(partCount).sPos.Z = (MOBH * (sideIndex / (myCount * 2)))
-                                        ElseIf sideIndex = Math.Ceiling(sideIndex / myCount) Then
+                                        ElseIf sideIndex = Math.Ceiling(myCount / 2) Then
                                             myProducts(0).myParts(partCount).sPos.X = (mOLW / 2)
                                             myProducts(0).myParts(partCount).sPos.Y = 0
                                             myProducts(0).myParts(partCount).sPos.Z = 0
-                                        ElseIf sideIndex > Math.Ceiling(sideIndex / myCount) Then
+                                        ElseIf sideIndex > Math.Ceiling(myCount / 2) Then
                                             myProducts(0).myParts(partCount).sPos.X = (mOLW / 2)
                                             myProducts(0).myParts(partCount).sPos.Y = 0
                                             myProducts(0).myParts(partCount).sPos.Z = -MOBH * (sideIndex / (myCount * 2))
@@ -2760,6 +2787,8 @@ Public Class agCanvas3D
     ''' </summary>
     Public Sub CreateMaterials()
         If RenderType Then
+            If Not txEmptySlot Is Nothing Then txEmptySlot.Dispose()
+            If Not txCont Is Nothing Then txCont.Dispose()
             txEmptySlot = Nothing
             txBlack = Nothing
             txCont = Nothing

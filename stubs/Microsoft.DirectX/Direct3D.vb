@@ -290,6 +290,8 @@ Namespace Microsoft.DirectX.Direct3D
 
     ' A texture is an image in memory; its one surface is drawn on through GDI+.
     Public Class Texture
+        Implements IDisposable
+
         Friend ReadOnly Image As Bitmap
 
         Friend Sub New(ByVal image As Bitmap)
@@ -299,6 +301,10 @@ Namespace Microsoft.DirectX.Direct3D
         Public Function GetSurfaceLevel(ByVal level As Integer) As Surface
             Return New Surface(Image)
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Image.Dispose()
+        End Sub
     End Class
 
     Public Class Surface

@@ -100,6 +100,10 @@ Namespace Microsoft.DirectX.Direct3D
             Return Indices
         End Function
 
+        ' LockIndexBuffer gives the index array itself, so there is nothing to hand back.
+        Public Sub UnlockIndexBuffer()
+        End Sub
+
         Public Sub DrawSubset(ByVal attributeID As Integer)
             Device.Draw(Me)
         End Sub
