@@ -23,7 +23,7 @@ Module agTranslate
                     'convert spaces to pluses
                     Mid(result, i, 1) = "+"
                 Case Else
-                    result = Left(result, i - 1) & "%" & Hex(c) & Mid(result, i + 1)
+                    result = Left(result, i - 1) & "%" & Hex(c).PadLeft(2, "0"c) & Mid(result, i + 1)
             End Select
         Next
 
@@ -32,15 +32,19 @@ Module agTranslate
     End Function
 
     Private Function TranslateText(ByVal input As String, ByVal languagePair As String) As String
-        Dim url As String = String.Format("http://www.google.com/translate_t?hl=en&text={0}&langpair={1}", input, languagePair)
+        Dim url As String = String.Format("http://www.google.com/translate_t?hl=en&text={0}&langpair={1}", URLEncode(input), languagePair)
 
         Dim webClient As System.Net.WebClient = New System.Net.WebClient
 
         Dim result As String = webClient.DownloadString(url)
         ' Skips past the marker and the markup that follows it, so the result starts at the
         ' translated text.
-        result = result.Substring(result.IndexOf("id=result_box") + 24)
-        result = result.Substring(0, result.IndexOf("</div"))
+        Dim markerPos As Integer = result.IndexOf("id=result_box")
+        If markerPos < 0 Then Return input
+        result = result.Substring(markerPos + 24)
+        Dim endPos As Integer = result.IndexOf("</div")
+        If endPos < 0 Then Return input
+        result = result.Substring(0, endPos)
 
         Return result
     End Function
@@ -91,6 +95,7 @@ Module agTranslate
                 TestoIta = TestoIta + " <br> "
                 ' The service returns apostrophes as "&#39;".
                 TestoIta = Replace(TestoIta, "&#39;", "'", 1, TestoIta.Length) ' fix per apostrofi
+                If Split(TestoIta, " <br> ").Length - 1 <> Math.Min(50, myList.Count - p + 1) Then TestoIta = ""
 
                 ' Pieces are matched to controls by position, starting at the first item of this
                 ' batch.
