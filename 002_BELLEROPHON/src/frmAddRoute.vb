@@ -57,9 +57,9 @@ Public Class frmAddRoute
         Dim NewLine As ListViewItem
         Try
 
-            ' On an empty result MoveFirst raises before Clear, so the old rows stay on screen.
-            rsTemp.MoveFirst()
+            ' Clear runs before MoveFirst, so an empty result still empties the list.
             Me.lvROUTES.Items.Clear()
+            rsTemp.MoveFirst()
             While Not rsTemp.EOF
                 NewLine = New ListViewItem(rsTemp.Fields("rROUTEDESCRIPTION").Value.ToString)
                 NewLine.SubItems.Add(rsTemp.Fields("rROUTECODE").Value.ToString)
@@ -73,6 +73,7 @@ Public Class frmAddRoute
         Catch ex As Exception
             Beep()
         End Try
+        rsTemp.Close()
 
     End Sub
 
