@@ -14,7 +14,7 @@ Public Class frmAlertPopup
     ''' found; otherwise they stay at their previous values, 0 on a new form, and the buttons then
     ''' act on that task id. Load runs when the form is shown, which the callers here do after
     ''' getDetails. So the visibility Load sets for SimpleButton1, SimpleButton2 and SimpleButton3
-    ''' replaces what is set here.
+    ''' replaces what is set here, though Load keeps SimpleButton3 hidden for a closed task.
     ''' </summary>
     Sub getDetails(ByVal alertID As Integer)
         iAlertID = alertID
@@ -81,16 +81,20 @@ Public Class frmAlertPopup
             ' taskChildren and taskParent are called for their side effect as well: they set
             ' childTaskID and parentTaskID, which the View Child and View Parent buttons use
             ' later.
-            If taskChildren(rsTEMP.Fields("sysTaskAssign").Value).HasRows = True Then
+            Dim drChild As OleDb.OleDbDataReader = taskChildren(rsTEMP.Fields("sysTaskAssign").Value)
+            If drChild.HasRows = True Then
                 SimpleButton1.Visible = True
             Else
                 SimpleButton1.Visible = False
             End If
-            If taskParent(rsTEMP.Fields("sysTaskAssign").Value).HasRows = True Then
+            drChild.Close()
+            Dim drParent As OleDb.OleDbDataReader = taskParent(rsTEMP.Fields("sysTaskAssign").Value)
+            If drParent.HasRows = True Then
                 SimpleButton2.Visible = True
             Else
                 SimpleButton2.Visible = False
             End If
+            drParent.Close()
             ComboBoxEdit1.Properties.Items.Clear()
             ComboBoxEdit2.Properties.Items.Clear()
             Dim rsSTAFF As Recordset
@@ -215,6 +219,7 @@ Public Class frmAlertPopup
         If dr.HasRows Then
             dr.Read()
             Dim alertID As Integer = dr("sysAlertID")
+            dr.Close()
             Dim myForm As New frmAlertPopup
             myForm.myDad = myDad
             myForm.getDetails(alertID)
@@ -222,6 +227,7 @@ Public Class frmAlertPopup
             myForm.BringToFront()
             myForm.ShowDialog()
         Else
+            dr.Close()
             cMsgBoxOK("OK", "This task has no parent tasks.", "No parent tasks linked", False, True)
         End If
     End Sub
@@ -235,12 +241,14 @@ Public Class frmAlertPopup
         If dr.HasRows Then
             dr.Read()
             Dim alertID As Integer = dr("sysAlertID")
+            dr.Close()
             Dim myForm As New frmAlertPopup
             myForm.myDad = myDad
             myForm.getDetails(alertID)
             myForm.ShowDialog()
             myForm.BringToFront()
         Else
+            dr.Close()
             cMsgBoxOK("OK", "This task has no child tasks.", "No child tasks linked", False, True)
         End If
     End Sub
@@ -411,8 +419,13 @@ Public Class frmAlertPopup
             ' The system alert goes only to staff with a user id above 0. The e-mail is sent only
             ' when the staff member also has an address and emailEnabled passes. A notice failure
             ' is caught separately, so the inserted alert stays.
-            Dim iUserId As Integer = getID("s3Staff", "sysID", staffID, "userID")
-            oSTAFFEMAIL = lookupID("s3Staff", "userID", iUserId, "email", "")
+            Dim iUserId As Integer = 0
+            oSTAFFEMAIL = ""
+            Try
+                iUserId = getID("s3Staff", "sysID", staffID, "userID")
+                oSTAFFEMAIL = lookupID("s3Staff", "userID", iUserId, "email", "")
+            Catch ex As Exception
+            End Try
             If iUserId > 0 Then
                 Try
                     Dim sText As String
@@ -560,6 +573,7 @@ Public Class frmAlertPopup
                         oEscID = rsTypeArea.Fields("EscID").Value
                         rsTypeArea.Close()
                     Else
+                        rsTypeArea.Close()
                         Dim rsDefault As New Recordset
                         rsDefault.ActiveConnection = myDad.myConnection
                         rsDefault.Open("Select csd.sysid as defID, s.sysid as AssignID, s.forename + ' ' + s.surname as AssignName, s2.sysid as EscID, s2.forename + ' ' + s2.surname as EscName from s3Staff s, s3Staff s2, agcuststaffdefault csd where sarea like '%" & Replace(area, "'", "''") & "%' and icusttype = " & iCustType2 & " and csd.staffID = s.sysID and csd.escstaffid = s2.sysid and iroleID = " & iRoleID & " order by assignment asc")
@@ -667,6 +681,7 @@ Public Class frmAlertPopup
                     cMsgBoxOK("OK", "Error adding child success task.", "Error", True, True)
                 End Try
             End If
+            myTaskAdmin.Close()
         Else
             ' This message appears before the close is attempted, so it shows even if the close
             ' then fails.
@@ -714,7 +729,12 @@ Public Class frmAlertPopup
             'define customer
             childTaskID = getTasks.Fields("iChildFailure").Value
             Dim iCustID As Integer = getTasks.Fields("iCustID").Value
-            Dim iCustType As Integer = getTasks.Fields("type").Value
+            Dim iCustType As Integer
+            If fixNull(getTasks.Fields("type").Value).Length = 0 Then
+                iCustType = 0
+            Else
+                iCustType = getTasks.Fields("type").Value
+            End If
 
             Dim myTaskAdmin As New Recordset
             Dim taskTime As Integer = 0
@@ -796,6 +816,7 @@ Public Class frmAlertPopup
                 End Try
 
             End If
+            myTaskAdmin.Close()
         Else
             cMsgBoxOK("OK", "There are no tasks linked to this task.", "Task Finished", False, True)
             Dim sqlCloseTask As New OleDb.OleDbCommand
@@ -819,6 +840,7 @@ Public Class frmAlertPopup
                 cMsgBoxOK("OK", "Error closing task", "Error", True, True)
             End Try
         End If
+        getTasks.Close()
         Cursor.Current = Cursors.Arrow
     End Sub
 
@@ -853,7 +875,7 @@ Public Class frmAlertPopup
             LabelControl4.Visible = True
             LabelControl10.Visible = True
             LabelControl11.Visible = True
-            SimpleButton3.Visible = True
+            SimpleButton3.Visible = LabelControl11.Text <> "Closed"
             ComboBoxEdit1.Visible = True
             LabelControl5.Visible = True
             ComboBoxEdit2.Visible = True
