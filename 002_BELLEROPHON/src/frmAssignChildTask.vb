@@ -22,7 +22,7 @@ Public Class frmAssignChildTask
     Dim escalationName As String = ""
     Dim roleName As String = ""
     ''' <summary>
-    ''' Stays 0 until a list entry is selected, and btnAssign inserts whatever value it holds.
+    ''' Stays 0 until a list entry is selected, and btnAssign refuses to assign while it is 0.
     ''' </summary>
     Dim staffAssignee As Integer = 0
     Dim staffname As String = ""
@@ -45,6 +45,7 @@ Public Class frmAssignChildTask
         ' returning 0. When there are duplicates, only the first row is used.
         RsmyID.MoveFirst()
         getID = RsmyID.Fields(idField).Value
+        RsmyID.Close()
     End Function
     ' Returns embase value of the table value
     Public Function lookupID(ByVal table As String, ByVal column As String, ByVal value As String, ByVal idField As String, ByVal myRole As String) As String
@@ -70,6 +71,7 @@ Public Class frmAssignChildTask
         ' The field value is returned as a String. Callers pass numeric ids as the value, and
         ' these are converted implicitly.
         lookupID = RsmyID.Fields(idField).Value
+        RsmyID.Close()
     End Function
 
     Private Sub frmAssignChildTask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -182,9 +184,10 @@ Public Class frmAssignChildTask
 
             rsEscalationStaff = New ADODB.Recordset
             rsEscalationStaff.ActiveConnection = myDad.myConnection
+            escalationID = 0
             rsEscalationStaff.Open("Select * from agStaffEscalation Where sysStaffID = " & staffAssignee)
-            ' Without an escalation row, escalationID and escalationName keep their earlier
-            ' values.
+            ' Without an escalation row, escalationID stays 0 and escalationName keeps its earlier
+            ' value.
             If Not rsEscalationStaff.EOF Then
                 rsEscalationStaff.MoveFirst()
                 escalationID = rsEscalationStaff.Fields("sysEscalationID").Value
@@ -211,9 +214,14 @@ Public Class frmAssignChildTask
             ' The alert row is committed before any notification is tried. A notification failure
             ' only shows a message and leaves the alert in place.
             myCMD.ExecuteScalar()
-            audit(myDad.UserId, "agtaskassign", "insert", selectSeed, myDad)
-            messageUserID = getID("s3Staff", "sysID", staffID, "userID")
-            Dim messageEmail As String = lookupID("s3Staff", "userID", messageUserID, "email", "")
+            audit(myDad.UserId, "agAlerts", "insert", selectSeed, myDad)
+            messageUserID = 0
+            Dim messageEmail As String = ""
+            Try
+                messageUserID = getID("s3Staff", "sysID", staffID, "userID")
+                messageEmail = lookupID("s3Staff", "userID", messageUserID, "email", "")
+            Catch ex As Exception
+            End Try
             ' The in-app message is sent only for staff linked to a user. E-mail also needs a
             ' non-empty address and emailEnabled to pass.
             If messageUserID > 0 Then
@@ -235,6 +243,10 @@ Public Class frmAssignChildTask
         End Try
     End Sub
     Private Sub btnAssign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssign.Click
+        If staffAssignee = 0 Then
+            MsgBox("Please select a staff member to assign the task to.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Assign Task")
+            Exit Sub
+        End If
         ' save data to table 
         Dim mySQL As String
         Dim myCMD As New OleDb.OleDbCommand
@@ -252,7 +264,7 @@ Public Class frmAssignChildTask
         mySQL = "INSERT INTO agTASKASSIGN(sysTaskAssign, SysTASKADMIN, sysStaffID, icustid, iEscalationID, sStatus, completionDate, iParentTask) VALUES ("
         ' completionDate is the start date supplied by the caller, including hours and minutes.
         ' The new row is always inserted as 'Queued'.
-        mySQL = mySQL & selectSeed.ToString & "," & taskID & "," & staffAssignee & "," & custID & "," & 2 & ",'Queued','" & Format(taskStartDate, "MM/dd/yyyy H:mm") & "', " & parentUniqueID & ")"
+        mySQL = mySQL & selectSeed.ToString & "," & taskID & "," & staffAssignee & "," & custID & "," & IIf(escalationID > 0, escalationID, 2) & ",'Queued','" & Format(taskStartDate, "MM/dd/yyyy H:mm") & "', " & parentUniqueID & ")"
         myCMD.CommandText = mySQL
         ' The steps are nested, so each runs only if the one before succeeded. There is no
         ' rollback: a later failure leaves the child row and its alert in place without the parent
@@ -282,7 +294,7 @@ Public Class frmAssignChildTask
             End Try
         Catch ex As Exception
             MsgBox("Error inserting child task.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
-
+            Exit Sub
         End Try
         ' is the new added child also benig assigned a child
         If getChildID(taskID) > 0 Then
@@ -369,11 +381,15 @@ errExit:
             rsChild.MoveFirst()
             ' A blank iChild, or no agTaskAdmin row at all, gives 0, meaning no chained task.
             If FixNull(rsChild.Fields("ichild").Value).Length = 0 Then
+                rsChild.Close()
                 Return 0
             Else
-                Return rsChild.Fields("iChild").Value
+                Dim childID As Integer = rsChild.Fields("iChild").Value
+                rsChild.Close()
+                Return childID
             End If
         Else
+            rsChild.Close()
             Return 0
         End If
     End Function

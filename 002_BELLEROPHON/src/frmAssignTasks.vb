@@ -508,8 +508,13 @@ Public Class frmAssignTasks
             cmdAlert.ExecuteScalar()
 
             audit(myDad.UserId, "agAlerts", "insert", intNewSeed, myDad)
-            Dim staffUserId As Integer = getID("s3Staff", "sysID", staffID, "userID")
-            Dim emailAddress As String = lookupID("s3Staff", "userID", staffUserId, "email", "")
+            Dim staffUserId As Integer = 0
+            Dim emailAddress As String = ""
+            Try
+                staffUserId = getID("s3Staff", "sysID", staffID, "userID")
+                emailAddress = lookupID("s3Staff", "userID", staffUserId, "email", "")
+            Catch ex As Exception
+            End Try
 
             ' A staff member with no user ID (0) gets neither the system alert nor the e-mail. The
             ' agAlerts row is still written.
