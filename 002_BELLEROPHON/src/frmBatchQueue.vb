@@ -47,7 +47,14 @@ Public Class frmBatchQueue
     Public Sub loadSawLists()
         ' An empty group leaves pMain blank. Clear also takes the hidden list boxes out of pMain,
         ' and later code reaches them only through their fields.
+        Dim oldChildren As New System.Collections.Generic.List(Of Control)
+        For Each c As Control In pMain.Controls
+            If TypeOf c Is frmBatchQueues Then oldChildren.Add(c)
+        Next
         pMain.Controls.Clear()
+        For Each c As Control In oldChildren
+            c.Dispose()
+        Next
         Dim myDataAdapter As System.Data.OleDb.OleDbDataAdapter
         Dim myDataTable As DataTable
         Dim rs As ADODB.Recordset
@@ -87,6 +94,7 @@ Public Class frmBatchQueue
                 rs.MovePrevious()
             End While
         End If
+        rs.Close()
 
     End Sub
 
