@@ -40,8 +40,9 @@ Public Class frmBatchQueues
         recSet.ActiveConnection = myDad.myConnection
         Try
             recSet.Open(SQL)
-            ' Any error drops to the Catch, keeping the rows and totals gathered so far.
-            recSet.MoveFirst()
+            ' Any error drops to the Catch, which shows it and keeps the rows and totals gathered
+            ' so far.
+            If Not recSet.EOF Then recSet.MoveFirst()
             While Not recSet.EOF
                 ' Sub-item order must match the columns: hidden sequence, batch, colour, parts
                 ' left, status, type. SubItems(4) below relies on it.
@@ -98,7 +99,7 @@ Public Class frmBatchQueues
                 recSet.MoveNext()
             End While
         Catch ex As Exception
-
+            s3GBCode.cMsgBoxOK("OK", ex.Message, "Error Populating List", True, True)
         End Try
         lTot.Text = "Parts : " & parts.ToString
         lCut.Text = "Cut : " & cut.ToString
