@@ -93,6 +93,7 @@ Public Class frmBatchSched
             End While
 
         End If
+        myLoadRS.Close()
         ' Setting index 0 raises SelectedIndexChanged, which selects the matching hidden row. Both
         ' lists come from the same query and ORDER BY, so their indexes line up.
         MachineRefreshDropdown.SelectedIndex = 0
@@ -333,7 +334,7 @@ Public Class frmBatchSched
 
             End If
         Catch ex As Exception
-
+            cMsgBoxOK("OK", "The batch could not be moved.", "Error moving batch", True, True)
         End Try
 
     End Sub
@@ -364,6 +365,7 @@ Public Class frmBatchSched
             End While
 
         End If
+        myLoadRS.Close()
         cbSaw2.SelectedIndex = 0
 
     End Sub
@@ -397,7 +399,7 @@ Public Class frmBatchSched
 
             End If
         Catch ex As Exception
-
+            cMsgBoxOK("OK", "The batch could not be moved to the selected saw.", "Error moving batch", True, True)
         End Try
 
     End Sub
@@ -420,8 +422,8 @@ Public Class frmBatchSched
         Try
 
             myBatchRS.Open(myBatchSQL)
-            ' An empty batch throws here. The order list stays cleared and the totals keep their
-            ' old text.
+            ' An empty batch throws here. The order list stays cleared and the totals are set
+            ' to 0.
             myBatchRS.MoveFirst()
             Dim lview As ListViewItem
             'gets information into the listview from the database
@@ -459,7 +461,11 @@ Public Class frmBatchSched
             tParts.Text = "Total Parts : " + myTot.ToString
             tunits.Text = "Total Units : " + myCut.ToString
         Catch ex As Exception
-
+            If (myBatchRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                myBatchRS.Close()
+            End If
+            tParts.Text = "Total Parts : 0"
+            tunits.Text = "Total Units : 0"
         End Try
 
     End Sub
@@ -558,7 +564,7 @@ Public Class frmBatchSched
 
             j = j + 1
             ' 14 batches per page.
-            If j = 14 Then
+            If j = 14 And a < i Then
                 myPrintMorePages = True
                 myPrintPageNo = myPrintPageNo + 1
                 Exit For
@@ -672,6 +678,7 @@ Public Class frmBatchSched
 
                 cMsgBoxOK("Ok", "Order No SO" + txtFindOrd.Text + " could not be found in any Batch.", "Not Found", False, False)
             End If
+            myRS.Close()
 
         End If
 
