@@ -103,16 +103,17 @@ Partial Public Class frmBellerophon
         ' the database update fails and its error is swallowed.
         cnstShowHelp = BarCheckItem1.Checked
         Try
-            Dim oCmd As New OleDbCommand
-            Dim sSql As String = "update s3user set showhelp = ? where sysid = ?"
-            oCmd.Connection = myOleConnection
-            oCmd.CommandText = sSql
-            ' OleDb binds "?" placeholders by position, not by name, so these must be added in the
-            ' order they appear in sSql. Both values are sent as strings, e.g. "True" or "False"
-            ' and the id's digits.
-            oCmd.Parameters.AddWithValue("@showhelp", cnstShowHelp.ToString)
-            oCmd.Parameters.AddWithValue("@sysid", UserId.ToString)
-            oCmd.ExecuteScalar()
+            Using oCmd As New OleDbCommand
+                Dim sSql As String = "update s3user set showhelp = ? where sysid = ?"
+                oCmd.Connection = myOleConnection
+                oCmd.CommandText = sSql
+                ' OleDb binds "?" placeholders by position, not by name, so these must be added in the
+                ' order they appear in sSql. Both values are sent as strings, e.g. "True" or "False"
+                ' and the id's digits.
+                oCmd.Parameters.AddWithValue("@showhelp", cnstShowHelp.ToString)
+                oCmd.Parameters.AddWithValue("@sysid", UserId.ToString)
+                oCmd.ExecuteScalar()
+            End Using
         Catch ex As Exception
 
         End Try
