@@ -226,7 +226,7 @@ Partial Public Class frmBellerophon
                 ' LogUserScreen returns is kept in the form's Tag.
                 aForm.Tag = s3GBCode.LogUserScreen(Me.UserId, Me.nbcMain.ActiveGroup.Caption, myPage.Text, Me)
             Else
-                s3GBCode.SelectNewTabPage(xtcMain, "Routes")
+                s3GBCode.SelectNewTabPage(xtcMain, "Routes New")
             End If
         End If
     End Sub
