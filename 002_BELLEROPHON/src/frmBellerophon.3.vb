@@ -295,7 +295,9 @@ Partial Public Class frmBellerophon
             ST = Nothing
             'retrieve newly saved file
             Dim fs As New FileStream(cnstFILEPATH & "newtemp.jpg", FileMode.Open, FileAccess.Read)
-            GetMyPic = Image.FromStream(fs)
+            Dim fsImg As Image = Image.FromStream(fs)
+            GetMyPic = New Bitmap(fsImg)
+            fsImg.Dispose()
             fs.Close()
         End If
         REC.Close()
@@ -312,7 +314,7 @@ Partial Public Class frmBellerophon
             mMyPic = ScaleImage(GetMyPic(lvMessageQueUe.Items(mNo).SubItems(1).Text), 50, 50)
             myBtnMsg.Glyph = mMyPic
             mTTit = lvMessageQueUe.Items(mNo).SubItems(2).Text & ": " & lvMessageQueUe.Items(mNo).SubItems(3).Text
-            If Len(mTTit) > 20 Then
+            If Len(mTTit) > 30 Then
                 myBtnMsg.Caption = Mid(mTTit, 1, 30) & "..."
             Else
                 myBtnMsg.Caption = mTTit
@@ -346,8 +348,8 @@ Partial Public Class frmBellerophon
         REC = New ADODB.Recordset
         REC.ActiveConnection = myConnection
         REC.Open(STR)
-        REC.MoveFirst()
         Try
+            REC.MoveFirst()
             ' Only a sender whose USERNAME is exactly "system" (case-sensitive) counts as a system
             ' alert. A missing or null field leaves the result False.
             If REC.Fields("USERNAME").Value.ToString = "system" Then
@@ -356,6 +358,7 @@ Partial Public Class frmBellerophon
         Catch ex As Exception
 
         End Try
+        REC.Close()
 
     End Function
     Public Sub myBtnMsg_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
