@@ -613,7 +613,8 @@ Partial Public Class frmBellerophon
 
                 myForm.myDad = Me
                 myForm.mymum = Me
-
+                bMRP = True
+                AddHandler myForm.Disposed, AddressOf frmMRP_Disposed
 
                 myPage.Controls.Add(myForm)
                 myPage.Text = "M.R.P."
@@ -631,6 +632,14 @@ Partial Public Class frmBellerophon
             End If
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' frmMRP cannot reach bMRP, so the flag is cleared here when its tab closes and the link can
+    ''' open the screen again.
+    ''' </summary>
+    Private Sub frmMRP_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+        bMRP = False
     End Sub
 
     Private Sub nbiRoutes_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles nbiRoutes.LinkClicked
