@@ -301,6 +301,7 @@ Partial Public Class frmBellerophon
                 ' Here the flag is set before the form is set up rather than just before the Add.
                 ' It still ends True on the first open.
                 bGeograph = True
+                AddHandler frmShowGeographical.Disposed, AddressOf frmMapAnal_Disposed
 
                 frmShowGeographical.TopLevel = False
                 frmShowGeographical.Visible = True
@@ -322,10 +323,18 @@ Partial Public Class frmBellerophon
 
     End Sub
 
+    ''' <summary>
+    ''' frmMapAnal cannot reach bGeograph, so the flag is cleared here when its tab closes and the
+    ''' link can open the screen again.
+    ''' </summary>
+    Private Sub frmMapAnal_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+        bGeograph = False
+    End Sub
+
     Private Sub nbiSalesPerf_LinkClicked(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles nbiSalesPerf.LinkClicked
     End Sub
     ''' <summary>
-    ''' There is no flag test here. Every click that passes the permission check adds another
+    ''' The flag is tested here. A click while the tab is open switches to the existing
     ''' Performance Targets tab.
     ''' </summary>
     Private Sub nbiPerfTargets_LinkClicked(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles nbiPerfTargets.LinkClicked
@@ -333,38 +342,42 @@ Partial Public Class frmBellerophon
         Dim frmInputPerfTargets As frmTargets
 
         If CanUserAccessNew(Me, Me.Name, sender.name, Me.UserId.ToString, True, False) Then
+            If bPerfTarg = False Then
 
-            frmPerformanceTargetsgui = New frmPerfTarg
-            Dim myNewTab As New DevExpress.XtraTab.XtraTabPage
-            frmPerformanceTargetsgui.TopLevel = False
-            frmPerformanceTargetsgui.Visible = True
-            ' bPerfTarg is set True, but this handler never reads it.
-            bPerfTarg = True
-            frmPerformanceTargetsgui.Dock = DockStyle.Fill
-            myNewTab.Controls.Add(frmPerformanceTargetsgui)
-            myNewTab.Text = "Performance Targets"
-            cnstMainTabPageOn = myNewTab.Text
-            myNewTab.ImageIndex = 20
-            frmPerformanceTargetsgui.myDad = Me
-            frmPerformanceTargetsgui.FrmStart()
-            xtcMain.TabPages.Add(myNewTab)
-            xtcMain.SelectedTabPage = myNewTab
-            ' The target input form is embedded in XtraTabPage2 of the performance form. It is
-            ' started before it is added, and it is not docked into a page until then.
-            frmInputPerfTargets = New frmTargets
-            frmInputPerfTargets.TopLevel = False
-            frmInputPerfTargets.Visible = True
-            frmInputPerfTargets.Dock = DockStyle.Fill
-            frmInputPerfTargets.myDad = Me
-            frmInputPerfTargets.myMum = Me
-            frmInputPerfTargets.FrmStart()
-            ' Clearing first leaves the input form as the only control on XtraTabPage2.
-            frmPerformanceTargetsgui.XtraTabPage2.Controls.Clear()
-            frmPerformanceTargetsgui.XtraTabPage2.Controls.Add(frmInputPerfTargets)
-            ' Two log entries are written for one click. Both use the same group and tab text, one
-            ' for each form.
-            frmPerformanceTargetsgui.Tag = LogUserScreen(Me.UserId, Me.nbcMain.ActiveGroup.Caption, myNewTab.Text, Me)
-            frmInputPerfTargets.Tag = LogUserScreen(Me.UserId, Me.nbcMain.ActiveGroup.Caption, myNewTab.Text, Me)
+                frmPerformanceTargetsgui = New frmPerfTarg
+                Dim myNewTab As New DevExpress.XtraTab.XtraTabPage
+                frmPerformanceTargetsgui.TopLevel = False
+                frmPerformanceTargetsgui.Visible = True
+                ' bPerfTarg is set True here and tested above.
+                bPerfTarg = True
+                frmPerformanceTargetsgui.Dock = DockStyle.Fill
+                myNewTab.Controls.Add(frmPerformanceTargetsgui)
+                myNewTab.Text = "Performance Targets"
+                cnstMainTabPageOn = myNewTab.Text
+                myNewTab.ImageIndex = 20
+                frmPerformanceTargetsgui.myDad = Me
+                frmPerformanceTargetsgui.FrmStart()
+                xtcMain.TabPages.Add(myNewTab)
+                xtcMain.SelectedTabPage = myNewTab
+                ' The target input form is embedded in XtraTabPage2 of the performance form. It is
+                ' started before it is added, and it is not docked into a page until then.
+                frmInputPerfTargets = New frmTargets
+                frmInputPerfTargets.TopLevel = False
+                frmInputPerfTargets.Visible = True
+                frmInputPerfTargets.Dock = DockStyle.Fill
+                frmInputPerfTargets.myDad = Me
+                frmInputPerfTargets.myMum = Me
+                frmInputPerfTargets.FrmStart()
+                ' Clearing first leaves the input form as the only control on XtraTabPage2.
+                frmPerformanceTargetsgui.XtraTabPage2.Controls.Clear()
+                frmPerformanceTargetsgui.XtraTabPage2.Controls.Add(frmInputPerfTargets)
+                ' Two log entries are written for one click. Both use the same group and tab text, one
+                ' for each form.
+                frmPerformanceTargetsgui.Tag = LogUserScreen(Me.UserId, Me.nbcMain.ActiveGroup.Caption, myNewTab.Text, Me)
+                frmInputPerfTargets.Tag = LogUserScreen(Me.UserId, Me.nbcMain.ActiveGroup.Caption, myNewTab.Text, Me)
+            Else
+                SelectNewTabPage(xtcMain, "Performance Targets")
+            End If
 
         End If
 
