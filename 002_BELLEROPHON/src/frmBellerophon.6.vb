@@ -35,6 +35,7 @@ Partial Public Class frmBellerophon
                 cMsgBoxOK("Ok", "The system has logged you out. Your login may have been reset manually by the Systems Administrator. You should be able to log back in again once you click Ok.", "Force Quit", True, True)
                 bConfirmExit = False
                 Application.Exit()
+                Exit Sub
             End If
             ' Counts every message sent to this user, read or not; broadcasts to -1 are not
             ' included.
@@ -61,7 +62,7 @@ Partial Public Class frmBellerophon
                         eMessage = myText
                         lvItem = New ListViewItem(rsCheck.Fields("bSYSID").Value.ToString)
                         lvItem.SubItems.Add(rsCheck.Fields("userid").Value.ToString)
-                        lvItem.SubItems.Add(StrConv(rsCheck.Fields("FORENAME").Value, VbStrConv.ProperCase) & " " & StrConv(rsCheck.Fields("SURNAME").Value, VbStrConv.ProperCase))
+                        lvItem.SubItems.Add(StrConv(rsCheck.Fields("FORENAME").Value.ToString, VbStrConv.ProperCase) & " " & StrConv(rsCheck.Fields("SURNAME").Value.ToString, VbStrConv.ProperCase))
                         lvItem.SubItems.Add(rsCheck.Fields("MESSAGE").Value.ToString)
                         lvMessageQueUe.Items.Add(lvItem)
                         getMessage(lvMessageQueUe.Items.Count - 1)
@@ -142,18 +143,24 @@ Partial Public Class frmBellerophon
         If PaperChanged = True Then
             PaperChanged = False
             Dim stream As New IO.FileStream(cnstFILEPATH & "s3Wallpaper", IO.FileMode.Open, IO.FileAccess.Read)
-            Dim image As Image = image.FromStream(stream)
-            Dim ePaper As New Bitmap(image)
-            myW = pWelcome.Width
-            myH = pWelcome.Height
-            Dim xPaper As New Bitmap(myW, myH)
-            Dim graphics As Graphics = graphics.FromImage(xPaper)
-            graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
-            graphics.DrawImage(ePaper, 0, 0, myW - 1, myH - 1)
-            pWelcome.BackgroundImage = xPaper
-            ' Closed only after the image has been copied into new bitmaps, since an image from
-            ' FromStream needs its stream while in use.
-            stream.Close()
+            Try
+                Dim image As Image = image.FromStream(stream)
+                Dim ePaper As New Bitmap(image)
+                myW = pWelcome.Width
+                myH = pWelcome.Height
+                Dim xPaper As New Bitmap(myW, myH)
+                Dim graphics As Graphics = graphics.FromImage(xPaper)
+                graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
+                graphics.DrawImage(ePaper, 0, 0, myW - 1, myH - 1)
+                pWelcome.BackgroundImage = xPaper
+                graphics.Dispose()
+                ePaper.Dispose()
+                image.Dispose()
+            Finally
+                ' Closed only after the image has been copied into new bitmaps, since an image from
+                ' FromStream needs its stream while in use.
+                stream.Close()
+            End Try
         End If
     End Sub
 
@@ -186,6 +193,7 @@ Partial Public Class frmBellerophon
         If rsValue.RecordCount > 0 Then
             GetEmailValue = FixNull(rsValue.Fields("eVALUE").Value)
         End If
+        rsValue.Close()
     End Function
 
     Private Function GetValue(ByVal myCode As String) As String
@@ -330,9 +338,6 @@ Partial Public Class frmBellerophon
             End If
             cnstLBLPRINTER = FixNull(rsUserData.Fields("DEFLBLPRINT").Value)
             cnstDOCPRINTER = FixNull(rsUserData.Fields("DEFDOCPRINT").Value)
-            With rsUserData
-                Dim iUserId As String = .Fields("userid").Value.ToString
-            End With
             rsUserData.Close()
         Catch ex As Exception
 
