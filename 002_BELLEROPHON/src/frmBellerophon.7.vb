@@ -57,12 +57,13 @@ Partial Public Class frmBellerophon
                     mTimer_Tick(Me.mTimer, e)
                 Catch ex As Exception
                     ' Any failure in the setup above leaves the main buttons disabled. The error
-                    ' itself is dropped.
+                    ' itself is shown to the user.
                     Try
                         DisableMainButtons()
                     Catch ex2 As Exception
 
                     End Try
+                    s3GBCode.cMsgBoxOK("Ok", "The main window could not be fully set up: " + ex.Message, "Setup Error", False, False)
                 End Try
 
                 Dim cmd As New OleDb.OleDbCommand
