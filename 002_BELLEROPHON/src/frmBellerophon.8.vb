@@ -103,6 +103,8 @@ Partial Public Class frmBellerophon
             ' before any tab is added. The next click tries again.
             If frmComp.bUserEnabled = False Then
                 cMsgBoxOK("OK", "User is not setup to access the helpdesk.", "Helpdesk Access Not Setup", True, True)
+                frmComp.Dispose()
+                MyChildTab.Dispose()
                 Exit Sub
             End If
 
