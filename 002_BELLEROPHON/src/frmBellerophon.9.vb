@@ -22,57 +22,64 @@ Partial Public Class frmBellerophon
         b = b + "   FROM s3SHORTCUTS"
         b = b + "    WHERE USERID =" & UserId.ToString & " order by iorder,sysshortcuts"
         dr.Open(b, myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
-        Dim da As New System.Data.OleDb.OleDbDataAdapter(b, myOleConnection)
-        Dim dtActive_Shortcuts As New DataTable("Active Shortcuts")
-        da.Fill(dtActive_Shortcuts)
-        'loop through and create menu items
-        FlowLayoutPanel1.Controls.Clear()
-        Dim f As New Font("Tahoma", 8, FontStyle.Bold)
-        If dr.RecordCount > 0 Then
-            dr.MoveFirst()
-            Do While Not dr.EOF
-
-                miMenuItem = New DevExpress.XtraEditors.LabelControl
-                With miMenuItem
-                    .MinimumSize = New System.Drawing.Size(60, 70)
-                End With
-                miMenuItem.Text = dr("SCNAME").Value
-                If dr("COL").Value = 0 Then
-                    miMenuItem.ForeColor = Color.Black
-                Else
-                    ' The stored integer is read as 32-bit ARGB with alpha in the high byte, e.g.
-                    ' -65536 (&HFFFF0000) gives opaque red. A NULL column was turned into 0 by
-                    ' ISNULL and shows black.
-                    miMenuItem.ForeColor = Color.FromArgb(CInt(dr("COL").Value))
-                End If
-                ' The height is 2.5 pixels per character, e.g. 12 characters give 30. MinimumSize
-                ' keeps it at 70 until the name passes 28 characters.
-                miMenuItem.Height = Len(miMenuItem.Text) * 2.5
-                miMenuItem.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-                miMenuItem.Appearance.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
-                miMenuItem.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-                ' TabIndex holds the icon number here, not a tab order.
-                miMenuItem.TabIndex = dr("SCICON").Value
-
-                miMenuItem.Font = f
-                miMenuItem.Appearance.ImageList = Me.ImageCollection
-                ' SCICON is used directly as an index into ImageCollection, so it must lie within
-                ' that collection's range.
-                miMenuItem.Appearance.Image = ImageCollection.Images.Item(dr("SCICON").Value)
-                miMenuItem.ImageAlignToText = DevExpress.XtraEditors.ImageAlignToText.TopCenter
-                miMenuItem.Appearance.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Bottom
-                ' Tag carries the form class name and AccessibleDescription carries FORMID.
-                ' clickShortcut reads both back, so they must stay in these properties.
-                miMenuItem.Tag = dr("FORMNAME").Value
-                miMenuItem.Cursor = Cursors.Hand
-                miMenuItem.AccessibleDescription = dr("FORMID").Value
-                AddHandler miMenuItem.Click, AddressOf Me.clickShortcut
-                AddHandler miMenuItem.MouseHover, AddressOf Me.LabelShortCut_MouseHover
-                AddHandler miMenuItem.MouseLeave, AddressOf Me.LabelShortCut_MouseLeave
-                FlowLayoutPanel1.Controls.Add(miMenuItem)
-                dr.MoveNext()
+        Try
+            Dim da As New System.Data.OleDb.OleDbDataAdapter(b, myOleConnection)
+            Dim dtActive_Shortcuts As New DataTable("Active Shortcuts")
+            da.Fill(dtActive_Shortcuts)
+            'loop through and create menu items
+            Do While FlowLayoutPanel1.Controls.Count > 0
+                FlowLayoutPanel1.Controls(0).Dispose()
             Loop
-        End If
+            FlowLayoutPanel1.Controls.Clear()
+            Dim f As New Font("Tahoma", 8, FontStyle.Bold)
+            If dr.RecordCount > 0 Then
+                dr.MoveFirst()
+                Do While Not dr.EOF
+
+                    miMenuItem = New DevExpress.XtraEditors.LabelControl
+                    With miMenuItem
+                        .MinimumSize = New System.Drawing.Size(60, 70)
+                    End With
+                    miMenuItem.Text = dr("SCNAME").Value
+                    If dr("COL").Value = 0 Then
+                        miMenuItem.ForeColor = Color.Black
+                    Else
+                        ' The stored integer is read as 32-bit ARGB with alpha in the high byte, e.g.
+                        ' -65536 (&HFFFF0000) gives opaque red. A NULL column was turned into 0 by
+                        ' ISNULL and shows black.
+                        miMenuItem.ForeColor = Color.FromArgb(CInt(dr("COL").Value))
+                    End If
+                    ' The height is 2.5 pixels per character, e.g. 12 characters give 30. MinimumSize
+                    ' keeps it at 70 until the name passes 28 characters.
+                    miMenuItem.Height = Len(miMenuItem.Text) * 2.5
+                    miMenuItem.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+                    miMenuItem.Appearance.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
+                    miMenuItem.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+                    ' TabIndex holds the icon number here, not a tab order.
+                    miMenuItem.TabIndex = dr("SCICON").Value
+
+                    miMenuItem.Font = f
+                    miMenuItem.Appearance.ImageList = Me.ImageCollection
+                    ' SCICON is used directly as an index into ImageCollection, so it must lie within
+                    ' that collection's range.
+                    miMenuItem.Appearance.Image = ImageCollection.Images.Item(dr("SCICON").Value)
+                    miMenuItem.ImageAlignToText = DevExpress.XtraEditors.ImageAlignToText.TopCenter
+                    miMenuItem.Appearance.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Bottom
+                    ' Tag carries the form class name and AccessibleDescription carries FORMID.
+                    ' clickShortcut reads both back, so they must stay in these properties.
+                    miMenuItem.Tag = dr("FORMNAME").Value
+                    miMenuItem.Cursor = Cursors.Hand
+                    miMenuItem.AccessibleDescription = dr("FORMID").Value
+                    AddHandler miMenuItem.Click, AddressOf Me.clickShortcut
+                    AddHandler miMenuItem.MouseHover, AddressOf Me.LabelShortCut_MouseHover
+                    AddHandler miMenuItem.MouseLeave, AddressOf Me.LabelShortCut_MouseLeave
+                    FlowLayoutPanel1.Controls.Add(miMenuItem)
+                    dr.MoveNext()
+                Loop
+            End If
+        Finally
+            dr.Close()
+        End Try
         ' bShowShortcuts is set by checkfordesktop before it calls this, so visibility follows the
         ' stored user setting.
         FlowLayoutPanel1.Visible = bShowShortcuts
@@ -114,9 +121,10 @@ Partial Public Class frmBellerophon
         Dim Open_Form_Count As Integer
         Open_Form_Count = Application.OpenForms.Count - 1
         Dim FormisOpen As Boolean = False
-        ' The form is counted as open when any open form has the Name stored in the tile's Tag.
+        ' The form is counted as open when any open form has the Name stored in the tile's Tag,
+        ' with or without the "frm" prefix.
         For i = 0 To Open_Form_Count
-            If Application.OpenForms.Item(i).Name = NBItem_Form_Name Then
+            If Application.OpenForms.Item(i).Name = NBItem_Form_Name OrElse Application.OpenForms.Item(i).Name = "frm" & NBItem_Form_Name Then
                 FormisOpen = True
                 s3GBCode.SelectNewTabPage(xtcMain, NBIn)
             End If
@@ -224,10 +232,14 @@ Partial Public Class frmBellerophon
         dr.Open(b, myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         ' A user with no S3USERCUSTOM row matches neither branch, so bShowShortcuts and the panel
         ' keep their current state.
-        If dr.RecordCount > 0 Then
+        Dim bShow As Boolean = False
+        Dim bFound As Boolean = dr.RecordCount > 0
+        If bFound Then bShow = (dr("SHOWSHORTS").Value = True)
+        dr.Close()
+        If bFound Then
             ' ISNULL maps a NULL setting to 'False', so only an explicit true value shows the
             ' tiles.
-            If dr("SHOWSHORTS").Value = True Then
+            If bShow Then
                 bShowShortcuts = True
                 refreshShortcutList()
             Else
