@@ -52,6 +52,7 @@ Public Class frmBellerophonLog
         Dim adoFlds As New ADODB.Recordset
         adoFlds.Open(sSQL, myMain.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If adoFlds.RecordCount > 0 Then GetValue = adoFlds.Fields("VALUE").Value
+        adoFlds.Close()
     End Function
 
     Private Function LogLogin(ByRef myMain As frmBellerophon) As Boolean
@@ -149,6 +150,9 @@ Public Class frmBellerophonLog
                 currentCommand.CommandText = sSQL
                 sResults = currentCommand.ExecuteScalar()
                 cnstSQLVersion = "FULL"
+                currentCommand.Dispose()
+                currentConnection.Close()
+                currentConnection.Dispose()
                 Return (sFullConnect)
             Catch ex1 As Exception
                 currentCommand.Dispose()
@@ -271,9 +275,11 @@ Public Class frmBellerophonLog
                                     Application.Exit()
                                 End If
                             Else
+                                rs.Close()
                                 cMsgBoxOK("Ok", "Your User Account has been Disabled." & vbNewLine & "Please contact I.T. for further assistance.", "User Account Error", True, False)
                             End If
                         Else
+                            rs.Close()
                             cMsgBoxOK("Ok", "Error in Login" & vbNewLine & "Please contact support, quote error L002", "Login Module", False, False)
                         End If
                     Catch ex As Exception
@@ -735,7 +741,7 @@ Public Class frmBellerophonLog
                     End Try
                 End If
             Next
-        Catch ex As SqlException
+        Catch ex As Exception
             Return (False)
         End Try
         Return (True)
