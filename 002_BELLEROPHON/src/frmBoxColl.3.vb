@@ -134,6 +134,12 @@ Partial Public Class frmBoxColl
         myMess = CheckBoxOk()
 
         If myMess = "" Then
+            If lblOrderNo.Text <> Me.txtFindOrder.Text Then
+                lblOrderNo.Text = Me.txtFindOrder.Text
+                GroupControl2.Text = "Items for the Order SO" & lblOrderNo.Text
+                ClearGrid(Me.GridBoxItems)
+                PopulateDetail(lblOrderNo.Text)
+            End If
             myCMD = New OleDbCommand
 
             mySEed = GetNewSeed(myDad).ToString
