@@ -43,6 +43,9 @@ Partial Public Class frmBoxColl
 
         rpt_object.DrawString("*COLLATED ITEMS LABEL*", fntB, System.Drawing.Brushes.Black, 2, 38)
         rpt_object.DrawString(s3GBCode.GetText("LABEL", "s3FOCOLL", "SYSID=" & myRowID, myDad) + " : " + myRowID, fntB, System.Drawing.Brushes.Black, 2, 44)
+        fnt.Dispose()
+        fntB.Dispose()
+        fntS.Dispose()
     End Sub
 
     Private Sub PrintDocumentOnPrintPageFromDLL2(ByVal sender As Object, ByVal ppea As System.Drawing.Printing.PrintPageEventArgs)
@@ -166,6 +169,10 @@ Partial Public Class frmBoxColl
                 End If
             End If
         Next
+        fnt.Dispose()
+        fntB.Dispose()
+        fntS.Dispose()
+        fntNS.Dispose()
     End Sub
 
     Private Function GetItemPos(ByVal myItemID As String, ByVal myOrdNo As String) As String
@@ -187,7 +194,7 @@ Partial Public Class frmBoxColl
             End If
             myRS.Close()
         Catch ex As Exception
-            i = "E"
+            Return "E"
         End Try
         Return i.ToString
     End Function
@@ -248,7 +255,7 @@ Partial Public Class frmBoxColl
                                 myCMD.Connection = myDad.myOleConnection
                                 myCMD.CommandText = myQuery
                                 myCMD.ExecuteScalar()
-                                myCMD.CommandText = "UPDATE s3ORDERDETAIL set sDETPROG =" + s3GBCode.cnstASSEMBLED + " WHERE SYSID=" + myFOID
+                                myCMD.CommandText = "UPDATE s3ORDERDETAIL set sDETPROG =" + s3GBCode.cnstASSEMBLED + " WHERE SYSID=" + GridViewBoxItems.GetRowCellValue(i, "ID").ToString
                                 myCMD.ExecuteScalar()
                             Catch ex As Exception
                                 s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on Box Take Out", True, True)
