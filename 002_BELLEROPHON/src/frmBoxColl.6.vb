@@ -62,7 +62,9 @@ Partial Public Class frmBoxColl
     Private Sub TreeListDoors_AfterDragNode(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.NodeEventArgs) Handles TreeListDoors.AfterDragNode
         Try
 
-            UpdateData("s3FOCOLL", "iPARENT", CType(myNode.ParentNode.Tag, String), "SYSID=" + myNode.Tag)
+            Dim myParentID As String = "0"
+            If myNode.ParentNode IsNot Nothing Then myParentID = CType(myNode.ParentNode.Tag, String)
+            UpdateData("s3FOCOLL", "iPARENT", myParentID, "SYSID=" + myNode.Tag)
             RefreshBoxes1(lblOrderNo.Text)
             TreeListDoors.FocusedNode = TreeListDoors.FindNodeByID(myNode.Id)
 
