@@ -27,7 +27,7 @@ Partial Public Class frmBoxColl
                 printDocument.Print()
             End If
         Catch ex As Exception
-            printDocument.Print()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -110,6 +110,9 @@ Partial Public Class frmBoxColl
             Brushes.Black, 2, 45)
         myGraphic.DrawString(sCol, myFont, _
             Brushes.Black, 2, 48)
+        myFont.Dispose()
+        myFontBig.Dispose()
+        myFontSmall.Dispose()
 
     End Sub
 
@@ -125,7 +128,7 @@ Partial Public Class frmBoxColl
             UpdateData("agFOCOLLTYPES", "bSPECIALBOX", "'" & bSpecOld.ToString & "'", "SYSFOCOLLTYPES=" & GridViewBoxTypes.GetRowCellValue(GridViewBoxTypes.FocusedRowHandle, "ID").ToString)
             PopBoxTypes()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
