@@ -5,7 +5,9 @@ Public Class frmCRM
     Public myMum As frmBellerophon
     Public custID As Integer = 0
     Private Sub brCustDetails_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles brCustDetails.ItemClick
-        XtraTabPage2.Controls.Clear()
+        Do While XtraTabPage2.Controls.Count > 0
+            XtraTabPage2.Controls(0).Dispose()
+        Loop
         XtraTabControl1.SelectedTabPage = XtraTabPage2
 
         Dim vartt As New frmCusts    ' Declare a new instance of a form.
@@ -76,7 +78,9 @@ Public Class frmCRM
         xfCustRole.Visible = True
         xfCustRole.Dock = DockStyle.Fill
         xfCustRole.BringToFront()
-        XtraTabPage2.Controls.Clear()
+        Do While XtraTabPage2.Controls.Count > 0
+            XtraTabPage2.Controls(0).Dispose()
+        Loop
         XtraTabPage2.Controls.Add(xfCustRole)
         XtraTabPage2.Text = "Assign Customer Role"
     End Sub
@@ -92,7 +96,9 @@ Public Class frmCRM
         xfCustRole.Visible = True
         xfCustRole.Dock = DockStyle.Fill
         xfCustRole.BringToFront()
-        XtraTabPage2.Controls.Clear()
+        Do While XtraTabPage2.Controls.Count > 0
+            XtraTabPage2.Controls(0).Dispose()
+        Loop
         XtraTabPage2.Controls.Add(xfCustRole)
         XtraTabPage2.Text = "Assign Customer Role"
     End Sub
@@ -186,7 +192,9 @@ Public Class frmCRM
         frmTaskA.cmbCustRole.Properties.Items.Clear()
         frmTaskA.cmbCustRole.Properties.Items.Add("Yes")
         frmTaskA.cmbCustRole.Text = "Yes"
-        XtraTabPage2.Controls.Clear()
+        Do While XtraTabPage2.Controls.Count > 0
+            XtraTabPage2.Controls(0).Dispose()
+        Loop
         XtraTabPage2.Controls.Add(frmTaskA)
         XtraTabPage2.Text = "Assign Customer Task"
     End Sub
@@ -234,11 +242,14 @@ Public Class frmCRM
         ' Clears the selection after a refill. The selection handlers then see index -1 and leave
         ' the label and button unchanged.
         lsbCustFound.SelectedIndex = -1
+        btnViewCustTasks.Visible = False
     End Sub
 
     Private Sub btnViewCustTasks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewCustTasks.Click
         XtraTabControl1.SelectedTabPage = XtraTabPage2
-        XtraTabPage2.Controls.Clear()
+        Do While XtraTabPage2.Controls.Count > 0
+            XtraTabPage2.Controls(0).Dispose()
+        Loop
         Dim vartt As New frmViewTasks    ' Declare a new instance of a form.
         vartt.myDad = myDad
 
