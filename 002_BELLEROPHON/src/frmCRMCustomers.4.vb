@@ -124,23 +124,23 @@ Partial Public Class frmCRMCustomers
 
                 'CUSTOMERADDRESSES
                 '********************************
-                txtAdd1.Text = myRecordSet.Fields.Item("cADD1").Value
-                txtAdd2.Text = myRecordSet.Fields.Item("cADD2").Value
-                txtAdd3.Text = myRecordSet.Fields.Item("cADD3").Value
-                txtAdd4.Text = myRecordSet.Fields.Item("cADD4").Value
-                txtAdd5.Text = myRecordSet.Fields.Item("cADD5").Value
-                txtPostCode.Text = myRecordSet.Fields.Item("cPOST").Value
-                txtTelno.Text = myRecordSet.Fields.Item("cTEL").Value
-                txtFaxno.Text = myRecordSet.Fields.Item("cFAX").Value
-                txtMobile.Text = myRecordSet.Fields.Item("cMOBILE").Value
-                txtEmail.Text = myRecordSet.Fields.Item("cEMAIL").Value
-                txtWeb.Text = myRecordSet.Fields.Item("cWEB").Value
-                cboxTitle.Text = myRecordSet.Fields.Item("cTITLE").Value
-                txtContactF.Text = myRecordSet.Fields.Item("cFORENAME").Value
-                txtContactS.Text = myRecordSet.Fields.Item("cSURNAME").Value
-                cboxInvoice.Text = myRecordSet.Fields.Item("cINVOICE").Value
-                cboxDelivery.Text = myRecordSet.Fields.Item("cDEL").Value
-                cboxHeadOffice.Text = myRecordSet.Fields.Item("cHQ").Value
+                txtAdd1.Text = FixNull(myRecordSet.Fields.Item("cADD1").Value)
+                txtAdd2.Text = FixNull(myRecordSet.Fields.Item("cADD2").Value)
+                txtAdd3.Text = FixNull(myRecordSet.Fields.Item("cADD3").Value)
+                txtAdd4.Text = FixNull(myRecordSet.Fields.Item("cADD4").Value)
+                txtAdd5.Text = FixNull(myRecordSet.Fields.Item("cADD5").Value)
+                txtPostCode.Text = FixNull(myRecordSet.Fields.Item("cPOST").Value)
+                txtTelno.Text = FixNull(myRecordSet.Fields.Item("cTEL").Value)
+                txtFaxno.Text = FixNull(myRecordSet.Fields.Item("cFAX").Value)
+                txtMobile.Text = FixNull(myRecordSet.Fields.Item("cMOBILE").Value)
+                txtEmail.Text = FixNull(myRecordSet.Fields.Item("cEMAIL").Value)
+                txtWeb.Text = FixNull(myRecordSet.Fields.Item("cWEB").Value)
+                cboxTitle.Text = FixNull(myRecordSet.Fields.Item("cTITLE").Value)
+                txtContactF.Text = FixNull(myRecordSet.Fields.Item("cFORENAME").Value)
+                txtContactS.Text = FixNull(myRecordSet.Fields.Item("cSURNAME").Value)
+                cboxInvoice.Text = FixNull(myRecordSet.Fields.Item("cINVOICE").Value)
+                cboxDelivery.Text = FixNull(myRecordSet.Fields.Item("cDEL").Value)
+                cboxHeadOffice.Text = FixNull(myRecordSet.Fields.Item("cHQ").Value)
 
                 lblAddedBy.Text = myRecordSet.Fields.Item("FORENAMEADD").Value + " " + myRecordSet.Fields.Item("SURNAMEADD").Value
                 lblDate1.Text = Format(myRecordSet.Fields.Item("cADATETIME").Value, "dd/MM/yyyy")
@@ -148,7 +148,7 @@ Partial Public Class frmCRMCustomers
                 lblUpdateBy.Text = myRecordSet.Fields.Item("FORENAMEUP").Value + " " + myRecordSet.Fields.Item("SURNAMEUP").Value
                 lblDate2.Text = Format(myRecordSet.Fields.Item("cLDATETIME").Value, "dd/MM/yyyy")
                 lblTime2.Text = Format(myRecordSet.Fields.Item("cLDATETIME").Value, "HH:mm")
-                lblADDSYSID.Text = myRecordSet.Fields.Item("cADDSYSID").Value
+                lblADDSYSID.Text = FixNull(myRecordSet.Fields.Item("cADDSYSID").Value)
 
                 chkExcludeMail.Checked = FixNullBool(myRecordSet.Fields.Item("EXCLUDEMAIL").Value)
                 cbForce.Checked = FixNullBool(myRecordSet.Fields.Item("FORCEROUTE").Value)
@@ -217,6 +217,8 @@ Partial Public Class frmCRMCustomers
             ' Any failure from the details query onward, including the task count and the roles
             ' grid, ends here with one generic message. Later steps are skipped.
             cMsgBoxOK("Ok", "Error Retrieving Customer Details.", "Error", False, False)
+        Finally
+            If myRecordSet.State = ObjectStateEnum.adStateOpen Then myRecordSet.Close()
         End Try
 
 
@@ -262,6 +264,7 @@ Partial Public Class frmCRMCustomers
             lviewMoreAddresses.Items.Clear()
 
             For i = 1 To CounterRecordSet.RecordCount
+                myAddType = ""
                 ' These checks run in order, so a later flag wins. An address marked both INVOICE
                 ' and HEADOFFICE is listed as HEAD OFFICE.
                 If CounterRecordSet.Fields.Item("INVOICE").Value = "Y" Then myAddType = "INVOICE"
@@ -274,6 +277,7 @@ Partial Public Class frmCRMCustomers
                 CounterRecordSet.MoveNext()
             Next
         End If
+        CounterRecordSet.Close()
 
     End Sub
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
