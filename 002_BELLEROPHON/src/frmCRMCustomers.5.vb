@@ -167,6 +167,9 @@ Partial Public Class frmCRMCustomers
                 myComboBox.Items.Add(myRS.Fields("DESCRIPTION").Value)
                 myRS.MoveNext()
             Next i
+            ' The all-types entry comes after the types, so the combo's index still gives the
+            ' row of arrCUSTTYPE.
+            If myComboBox.Name = "cboxCustTypeDisc" Then myComboBox.Items.Add("ALL CUSTOMER TYPES")
         End If
         myRS.Close()
 
