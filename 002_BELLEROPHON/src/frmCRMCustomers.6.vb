@@ -268,6 +268,7 @@ Partial Public Class frmCRMCustomers
                 myCmd.ExecuteScalar()
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "Error Deleting Customer Details.", "Error", False, False)
+                Exit Sub
             End Try
 
             ' Delete Addresses
@@ -473,7 +474,7 @@ Partial Public Class frmCRMCustomers
 
                 myTmpValues = myTmpValues & sDiscSysid & ","
                 myTmpValues = myTmpValues & lblSYSID.Text & ","
-                myTmpValues = myTmpValues & nDisc.ToString & ","
+                myTmpValues = myTmpValues & nDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
                 If chkboxTimeLimit.Checked = True Then
                     myTmpValues = myTmpValues & "'" & Format(dtpStartDate.Value, "MM/dd/yyyy") & "',"
