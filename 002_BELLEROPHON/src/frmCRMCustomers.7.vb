@@ -33,8 +33,8 @@ Partial Public Class frmCRMCustomers
         End If
 
         If NewErrorState = False Then
-            ' Only the exact text "0" counts as zero here.
-            If txtDisc.Text = "" Or txtDisc.Text = "0" Then
+            ' Any numeric text whose value is zero counts as zero here.
+            If txtDisc.Text = "" Or (IsNumeric(txtDisc.Text) AndAlso CDbl(txtDisc.Text) = 0) Then
                 Call cMsgBoxOK("Ok", "You Cannot Add this Discount as it is blank or Zero valued.", "Error", False, False)
                 NewErrorState = True
             End If
@@ -180,6 +180,9 @@ Partial Public Class frmCRMCustomers
             Dim ThisRecordSet As ADODB.Recordset = GetData("s3CUSTOMERDISCOUNTSEXCLUSIONS", "*", "cDISCSYSID=" & lviewDiscounts.SelectedItems(0).SubItems(17).Text)
             ' Each exclusion row of this discount (column 17 is its SYSID) ticks the matching
             ' product type. Any exclusion at all turns on the Exclude option.
+            For Each TempProdItem As ListViewItem In lviewProdTypes.Items
+                TempProdItem.Checked = False
+            Next
             If ThisRecordSet.RecordCount > 0 Then
                 ThisRecordSet.MoveFirst()
                 chkboxExclude.Checked = True
