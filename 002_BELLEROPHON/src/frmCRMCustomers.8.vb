@@ -217,7 +217,7 @@ Partial Public Class frmCRMCustomers
                 ' 1. Update the Customer Discount
                 UpdateData("s3CUSTOMERDISCOUNTS", _
                            "cDISCOUNT", _
-                           dDisc.ToString, _
+                           dDisc.ToString(System.Globalization.CultureInfo.InvariantCulture), _
                            "SYSID=" & strSelectedItemSys)
 
                 ' 2 & 3 The Discount Dates
@@ -290,7 +290,7 @@ Partial Public Class frmCRMCustomers
                     If bRangeTypeChange = True Then
                         UpdateData("s3CUSTOMERDISCOUNTS", _
                                  "cRANGETYPE", _
-                                arrRANGES(cboxRange.SelectedIndex).SYSID.ToString & ",", _
+                                arrRANGES(cboxRange.SelectedIndex).SYSID.ToString, _
                                 "SYSID=" & strSelectedItemSys)
                     End If
                 Else
@@ -385,7 +385,8 @@ Partial Public Class frmCRMCustomers
         Dim dtStartDate, dtEndDate As Date
 
 
-        Dim lSYSID, lNewID As Long
+        Dim lSYSID As Long
+        Dim trans As OleDbTransaction = Nothing
 
         With myDad
 
@@ -399,17 +400,16 @@ Partial Public Class frmCRMCustomers
                              "WHERE cCUSTID=?"
                     cmdCustDisc.CommandText = strSQL
                     cmdCustDisc.Connection = .myOleConnection
+                    trans = .myOleConnection.BeginTransaction()
+                    cmdCustDisc.Transaction = trans
                     cmdCustDisc.Parameters.Clear()
                     cmdCustDisc.Parameters.AddWithValue("?", lblSYSID.Text)
                     cmdCustDisc.ExecuteScalar()
 
                     For K = 0 To lviewDiscounts.Items.Count - 1
 
-                        ' Get the New Seed
-                        lNewID = s3GBCode.GetNewSeed(myDad)
-
-                        ' First, make sure we have a seed created
-                        lSYSID = CLng(lNewID.ToString)
+                        ' Every row keeps the SYSID held in column 17, so its exclusions stay linked.
+                        lSYSID = CLng(lviewDiscounts.Items(K).SubItems(17).Text)
 
                         ' Build the insert statement
                         With lviewDiscounts
@@ -423,7 +423,8 @@ Partial Public Class frmCRMCustomers
                                           "cADDEDBY,cADATETIME,cLUPDBY,cLDATETIME)"
                             Else
                                 strSQL = "INSERT INTO s3CUSTOMERDISCOUNTS " & _
-                                         "(SYSID,cCUSTID,cDISCOUNT,"
+                                         "(SYSID,cCUSTID,cDISCOUNT,cDISCOUNTSTARTDATE," & _
+                                         "cDISCOUNTENDDATE,"
                                 strSQL += "cORDTYPE,cPRODTYPE,cRANGETYPE," & _
                                           "cADDEDBY,cADATETIME,cLUPDBY,cLDATETIME)"
                             End If
@@ -431,7 +432,7 @@ Partial Public Class frmCRMCustomers
                             cmdCustDisc.Parameters.Clear()
                             cmdCustDisc.Parameters.AddWithValue("?", lSYSID)
                             cmdCustDisc.Parameters.AddWithValue("?", lblSYSID.Text)
-                            cmdCustDisc.Parameters.AddWithValue("?", .Items(K).SubItems(0).Text)
+                            cmdCustDisc.Parameters.AddWithValue("?", CDbl(.Items(K).SubItems(0).Text))
 
                             ' Add The Start Date
                             If Not .Items(K).SubItems(2).Text = "" Then
@@ -439,6 +440,8 @@ Partial Public Class frmCRMCustomers
                                 strSQL += ",?"
                                 cmdCustDisc.Parameters.AddWithValue("?", VB.Format(dtStartDate, "MM/dd/yyyy"))
                             Else
+                                strSQL += ",?"
+                                cmdCustDisc.Parameters.AddWithValue("?", DBNull.Value)
                             End If
 
                             ' Add the End Date
@@ -446,6 +449,9 @@ Partial Public Class frmCRMCustomers
                                 dtEndDate = CDate(.Items(K).SubItems(3).Text)
                                 strSQL += ",?"
                                 cmdCustDisc.Parameters.AddWithValue("?", VB.Format(dtEndDate, "MM/dd/yyyy"))
+                            Else
+                                strSQL += ",?"
+                                cmdCustDisc.Parameters.AddWithValue("?", DBNull.Value)
                             End If
 
                             ' Add Order Type
@@ -500,6 +506,9 @@ Partial Public Class frmCRMCustomers
 
                     Next K
 
+                    trans.Commit()
+                    trans = Nothing
+
                     ' Tell everyone that the saves went OK
                     s3GBCode.cMsgBoxOK("Ok", _
                                        "The Discounts for this Customer have been Saved.", _
@@ -513,6 +522,7 @@ Partial Public Class frmCRMCustomers
                     End If
 
                 Catch myException As Exception
+                    If trans IsNot Nothing Then trans.Rollback()
                     s3GBCode.cMsgBoxOK("Ok", _
                                        "Error Saving the Customer Discounts.", _
                                        "Error", _

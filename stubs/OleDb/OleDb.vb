@@ -3,7 +3,7 @@
 ' over System.Data's of the same name, so no caller changes. Every statement goes to PostgreSQL
 ' through Npgsql and the SQL Server stand-in (stubs/SqlServer), with ? bound by position. Errors come
 ' as OleDbException with the server's message and SQL Server's native error number.
-' OleDbType and OleDbTransaction (never begun here, so always Nothing) are System.Data's own.
+' OleDbType is System.Data's own.
 Imports Npgsql
 Imports SqlServerStandIn
 
@@ -52,6 +52,15 @@ Namespace Global.System.Data.OleDb
             Close()
         End Sub
 
+        ' the connection's own session runs its commands in the transaction, as Npgsql does
+        Public Function BeginTransaction() As OleDbTransaction
+            Try
+                Return New OleDbTransaction(Session("BeginTransaction").BeginTransaction())
+            Catch ex As Exception
+                Throw OleDbException.From(ex)
+            End Try
+        End Function
+
         Friend Function Session(use As String) As NpgsqlConnection
             If npg Is Nothing Then Throw New InvalidOperationException(use & " requires an open and available Connection. The connection's current state is closed.")
             ' While a reader still streams rows, SQL Server's OLE DB provider runs the next command on another
@@ -65,6 +74,22 @@ Namespace Global.System.Data.OleDb
             End If
             Return spare
         End Function
+    End Class
+
+    Public Class OleDbTransaction
+        Private ReadOnly t As NpgsqlTransaction
+
+        Friend Sub New(transaction As NpgsqlTransaction)
+            t = transaction
+        End Sub
+
+        Public Sub Commit()
+            t.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            t.Rollback()
+        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -206,6 +231,12 @@ Namespace Global.System.Data.OleDb
         Default Public ReadOnly Property Item(ordinal As Integer) As Object
             Get
                 Return r(ordinal)
+            End Get
+        End Property
+
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return r.IsClosed
             End Get
         End Property
 
