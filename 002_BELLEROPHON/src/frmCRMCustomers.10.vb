@@ -79,9 +79,9 @@ Partial Public Class frmCRMCustomers
                         strSQL = strSQL & "FROM s3CUSTOMER LEFT OUTER JOIN "
                         strSQL = strSQL & "s3CUSTOMERTYPES ON s3CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID "
                         strSQL = strSQL & "WHERE (s3CUSTOMER.SYSID <> " & lblSYSID.Text & ") "
-                        ' In SQL a NULL never compares unequal to 'End User'. So this condition
-                        ' drops End User customers and also customers whose type has no match.
-                        strSQL = strSQL & "AND (s3CUSTOMERTYPES.DESCRIPTION <> 'End User')"
+                        ' A customer whose type has no match has a NULL description; it is kept,
+                        ' and only End User customers are dropped.
+                        strSQL = strSQL & "AND (s3CUSTOMERTYPES.DESCRIPTION IS NULL OR s3CUSTOMERTYPES.DESCRIPTION <> 'End User')"
 
                         rs2.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
                         ' MoveFirst on an empty result raises an error, so having no target
@@ -141,7 +141,7 @@ Partial Public Class frmCRMCustomers
 
                             strSQL2 = strSQL2 & " VALUES (" & myROWS.ToString & ","
                             strSQL2 = strSQL2 & lRows.ToString & ","
-                            strSQL2 = strSQL2 & rs.Fields("cDISCOUNT").Value.ToString & ",'"
+                            strSQL2 = strSQL2 & Convert.ToString(rs.Fields("cDISCOUNT").Value, System.Globalization.CultureInfo.InvariantCulture) & ",'"
                             If Not blnZERODISC Then
                                 Dim myQDate As Date = rs.Fields("cDISCOUNTSTARTDATE").Value
                                 Dim myADate As Date = rs.Fields("cDISCOUNTENDDATE").Value

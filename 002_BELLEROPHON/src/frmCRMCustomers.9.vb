@@ -27,29 +27,30 @@ Partial Public Class frmCRMCustomers
 
             myRecordset.Open(mySQLString, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified, CommandTypeEnum.adCmdUnspecified)
 
-            txtAdd1.Text = myRecordset.Fields("cADD1").Value
-            txtAdd2.Text = myRecordset.Fields("cADD2").Value
-            txtAdd3.Text = myRecordset.Fields("cADD3").Value
-            txtAdd4.Text = myRecordset.Fields("cADD4").Value
-            txtAdd5.Text = myRecordset.Fields("cADD5").Value
-            txtPostCode.Text = myRecordset.Fields("cPOST").Value
-            txtTelno.Text = myRecordset.Fields("cTEL").Value
-            txtFaxno.Text = myRecordset.Fields("cFAX").Value
-            txtMobile.Text = myRecordset.Fields("cMOBILE").Value
-            txtEmail.Text = myRecordset.Fields("cEMAIL").Value
-            txtWeb.Text = myRecordset.Fields("cWEB").Value
-            cboxTitle.Text = myRecordset.Fields("cTITLE").Value
-            txtContactF.Text = myRecordset.Fields("cFORENAME").Value
-            txtContactS.Text = myRecordset.Fields("cSURNAME").Value
-            cboxInvoice.Text = myRecordset.Fields("cINVOICE").Value
-            cboxDelivery.Text = myRecordset.Fields("cDEL").Value
-            cboxHeadOffice.Text = myRecordset.Fields("cHQ").Value
+            txtAdd1.Text = FixNull(myRecordset.Fields("cADD1").Value)
+            txtAdd2.Text = FixNull(myRecordset.Fields("cADD2").Value)
+            txtAdd3.Text = FixNull(myRecordset.Fields("cADD3").Value)
+            txtAdd4.Text = FixNull(myRecordset.Fields("cADD4").Value)
+            txtAdd5.Text = FixNull(myRecordset.Fields("cADD5").Value)
+            txtPostCode.Text = FixNull(myRecordset.Fields("cPOST").Value)
+            txtTelno.Text = FixNull(myRecordset.Fields("cTEL").Value)
+            txtFaxno.Text = FixNull(myRecordset.Fields("cFAX").Value)
+            txtMobile.Text = FixNull(myRecordset.Fields("cMOBILE").Value)
+            txtEmail.Text = FixNull(myRecordset.Fields("cEMAIL").Value)
+            txtWeb.Text = FixNull(myRecordset.Fields("cWEB").Value)
+            cboxTitle.Text = FixNull(myRecordset.Fields("cTITLE").Value)
+            txtContactF.Text = FixNull(myRecordset.Fields("cFORENAME").Value)
+            txtContactS.Text = FixNull(myRecordset.Fields("cSURNAME").Value)
+            cboxInvoice.Text = FixNull(myRecordset.Fields("cINVOICE").Value)
+            cboxDelivery.Text = FixNull(myRecordset.Fields("cDEL").Value)
+            cboxHeadOffice.Text = FixNull(myRecordset.Fields("cHQ").Value)
             lblADDSYSID.Text = myRecordset.Fields("cADDSYSID").Value
 
             myRecordset.Close()
 
 
         Catch ex As Exception
+            If myRecordset.State = ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("Ok", "Error Retrieving the Other Customer Address.", "Error", False, False)
         End Try
 
@@ -187,6 +188,7 @@ Partial Public Class frmCRMCustomers
             End If
             myRecRANGES.Close()
         Catch exc As Exception
+            If myRecRANGES IsNot Nothing AndAlso myRecRANGES.State = ADODB.ObjectStateEnum.adStateOpen Then myRecRANGES.Close()
             cMsgBoxOK("Ok", "Error Populating Ranges.", "Error", False, False)
         End Try
     End Sub
@@ -223,7 +225,7 @@ Partial Public Class frmCRMCustomers
         mySQLstring = mySQLstring & "FROM s3CUSTOMER LEFT OUTER JOIN "
         mySQLstring = mySQLstring & "s3CUSTOMERTYPES ON s3CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID "
         mySQLstring = mySQLstring & "WHERE (s3CUSTOMER.NAME LIKE ? AND s3CUSTOMER.NAME<>?) "
-        mySQLstring = mySQLstring & "AND (s3CUSTOMERTYPES.DESCRIPTION <> 'End User') "
+        mySQLstring = mySQLstring & "AND (s3CUSTOMERTYPES.DESCRIPTION IS NULL OR s3CUSTOMERTYPES.DESCRIPTION <> 'End User') "
         mySQLstring = mySQLstring & "ORDER BY s3CUSTOMER.NAME ASC"
 
         mySearch = "%" & msgBack & "%"
