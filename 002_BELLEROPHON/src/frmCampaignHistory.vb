@@ -49,9 +49,9 @@ Public Class frmCampaignHistory
         End If
     End Sub
     ''' <summary>
-    ''' Fills the information panel. If the campaign has task assignments, the one with the highest
-    ''' SYSTASKASSIGN is treated as current and its id goes into taskID. Otherwise only the campaign
-    ''' row is read, taskID is 0 and all three task buttons are disabled.
+    ''' Fills the information panel. If the campaign's current assignment (SYSCURRTASKID) is
+    ''' found, its id goes into taskID. Otherwise only the campaign row is read, taskID is 0 and all
+    ''' three task buttons are disabled.
     ''' </summary>
     Public Sub getCampInfo(ByVal campID As Integer)
         Dim sql As String = ""
@@ -62,7 +62,7 @@ Public Class frmCampaignHistory
         sql = "SELECT     agCAMPAIGNS.sCampaignName, agCAMPAIGNS.dStartDate, agCAMPAIGNS.dEndDate, agTASKADMIN.sTaskName, agTASKASSIGN.sStatus, "
         sql &= "  agTASKADMIN_1.sTaskName AS [Success Task], agTASKADMIN_2.sTaskName AS [Failure Task], agTASKASSIGN.SYSTASKASSIGN"
         sql &= "  FROM         agCAMPAIGNS INNER JOIN"
-        sql &= "  agTASKASSIGN ON agCAMPAIGNS.SYSTASKID = agTASKASSIGN.sysTaskAdmin INNER JOIN"
+        sql &= "  agTASKASSIGN ON agCAMPAIGNS.SYSCURRTASKID = agTASKASSIGN.sysTaskAssign INNER JOIN"
         sql &= "  agTASKADMIN ON agTASKASSIGN.sysTaskAdmin = agTASKADMIN.sysTaskAdmin LEFT OUTER JOIN"
         sql &= "  agTASKADMIN AS agTASKADMIN_2 ON agTASKADMIN.iChildFailure = agTASKADMIN_2.sysTaskAdmin LEFT OUTER JOIN"
         sql &= "  agTASKADMIN AS agTASKADMIN_1 ON agTASKADMIN.iChildSuccess = agTASKADMIN_1.sysTaskAdmin"
@@ -127,7 +127,7 @@ Public Class frmCampaignHistory
                 txtCampEnd.Text = Format(rs.Fields("DENDDATE").Value, cnstDTBOUTFORMAT)
                 cmd.CommandText = "SELECT TOP(1)DDATE FROM AGCAMPAIGNHISTORY WHERE SYSCAMPAIGNID = " & campID & " ORDER BY DDATE DESC"
                 txtLastUpdate.Text = Format(cmd.ExecuteScalar, cnstDTBOUTFORMAT)
-                cmd.CommandText = "SELECT TOP(1)DDATE FROM AGCAMPAIGNHISTORY WHERE SYSCAMPAIGNID = " & campID & " AND SACTION LIKE '%NEW CAMPAIGN%' AND SACTION LIKE '%ADDED%' ORDER BY DDATE DESC"
+                cmd.CommandText = "SELECT TOP(1)DDATE FROM AGCAMPAIGNHISTORY WHERE SYSCAMPAIGNID = " & campID & " AND SACTION LIKE '%NEW CAMPAIGN%' AND SACTION LIKE '%ADDED%' ORDER BY DDATE"
                 txtAddDate.Text = Format(cmd.ExecuteScalar, cnstDTBOUTFORMAT)
                 txtCustQuant.Text = grdViewCampCustomers.RowCount
                 txtCurrTask.Text = ""
@@ -167,7 +167,7 @@ Public Class frmCampaignHistory
             Dim detailSQL As String = "SELECT     s3CUSTOMER.CUSTOMERNO AS [Customer Number], s3CUSTOMERTYPES.DESCRIPTION AS [Customer Type], agCAMPAIGNCUSTS.postCode AS [Post Code], "
             detailSQL &= " agTASKADMIN.sTaskName AS [Campaign Task], agTASKASSIGN.sStatus AS [Task Status], agTASKASSIGN.assignDate AS [Assign Date], "
             detailSQL &= " agTASKASSIGN.completionDate AS [Completion Date], "
-            detailSQL &= " CASE WHEN agCAMPAIGNCUSTS.adTYPE = 'defInvoice' THEN 'Invoice Address Used' WHEN agCAMPAIGNCUSTS.postCode = 'defHEADOFFICE' THEN 'Head Office Address Used'"
+            detailSQL &= " CASE WHEN agCAMPAIGNCUSTS.adTYPE = 'defInvoice' THEN 'Invoice Address Used' WHEN agCAMPAIGNCUSTS.adTYPE = 'defHEADOFFICE' THEN 'Head Office Address Used'"
             detailSQL &= " WHEN agCAMPAIGNCUSTS.adTYPE = 'defDELIVERY' THEN 'Delivery Address Used' END AS [Address Used]"
             detailSQL &= " FROM         agTASKASSIGN INNER JOIN"
             detailSQL &= " agTASKADMIN ON agTASKASSIGN.sysTaskAdmin = agTASKADMIN.sysTaskAdmin RIGHT OUTER JOIN"
@@ -182,15 +182,16 @@ Public Class frmCampaignHistory
             CmdDetails.Fill(dSet, "Details")
             Dim dcParent As DataColumn = dSet.Tables("Custs").Columns("Customer Number")
             Dim dcChild As DataColumn = dSet.Tables("Details").Columns("Customer Number")
+            dSet.Relations.Add("Customer Details", dcParent, dcChild, False)
             grdCCampCustomers.DataSource = dSet.Tables("Custs")
             ' This is called after binding so that the customer count reflects the new rows.
             getCampInfo(campID)
         End If
     End Sub
-    Private Sub txtFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilter.KeyDown
-        ' KeyDown fires before the pressed key reaches the text, so the filter uses the text as it
-        ' stood before this key.
-        grdViewCampCustomers.ActiveFilterString = "Name like '%" & txtFilter.Text & "%'"
+    Private Sub txtFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilter.KeyUp
+        ' KeyUp fires after the pressed key reaches the text, so the filter uses the text as it
+        ' stands after this key.
+        grdViewCampCustomers.ActiveFilterString = "Name like '%" & Replace(txtFilter.Text, "'", "''") & "%'"
     End Sub
     ''' <summary>
     ''' Removal is a soft delete. bACTIVE is set to FALSE, a history row is written, and the
@@ -227,7 +228,7 @@ Public Class frmCampaignHistory
                     getHistory(lCamp)
                     getCampCusts(lCamp)
                 Catch ex As Exception
-
+                    cMsgBoxOK("OK", "Error removing the customer from the campaign.", "Error", True, True)
                 End Try
 
             End If
@@ -276,8 +277,8 @@ Public Class frmCampaignHistory
         Dim c As Integer = 0
         Me.grdViewCustDetails = CType(sender.GetDetailView(e.RowHandle, 0), DevExpress.XtraGrid.Views.Grid.GridView)
         Dim dRow As DataRow = grdViewCampCustomers.GetDataRow(e.RowHandle)
-        ' Customer Number must convert to an integer, or CInt throws here.
-        custID = CInt(dRow("Customer Number"))
+        ' A Customer Number that does not convert to an integer leaves custID at -1.
+        If Not Integer.TryParse(dRow("Customer Number").ToString, custID) Then custID = -1
         ' The handler is added on every expansion of a row.
         AddHandler grdViewCustDetails.Click, AddressOf grdViewCustDetails_Click
         grdViewCustDetails.Columns("Customer Number").Visible = False
@@ -290,7 +291,7 @@ Public Class frmCampaignHistory
     Private Sub grdViewCustDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Row 0 of the detail view is read whichever detail row was clicked.
         Dim dRow As DataRow = grdViewCustDetails.GetDataRow(0)
-        custID = CInt(dRow("Customer Number"))
+        If Not Integer.TryParse(dRow("Customer Number").ToString, custID) Then custID = -1
 
     End Sub
     ''' <summary>
@@ -473,6 +474,7 @@ Public Class frmCampaignHistory
                     cMsgBoxOK("OK", "Error adding child success task.", "Error", True, True)
                 End Try
             End If
+            rs2.Close()
         Else
             ' No child task of this kind exists, so this assignment ends the campaign. The message
             ' appears before any update runs.
