@@ -138,10 +138,10 @@ Public Class frmCapEst
         dow = schedEst.dStartDate.DayOfWeek
 
         ' DayOfWeek counts Sunday as 0 and Monday as 1, so this moves the start back to that
-        ' week's Monday. For a Wednesday (3) it adds -2 days. For a Sunday (0) it adds +1 day,
-        ' which gives the following Monday.
+        ' week's Monday. For a Wednesday (3) it adds -2 days. For a Sunday (0) it adds -6 days,
+        ' which gives the Monday before it.
         If dow <> 1 Then
-            current_date = current_date.AddDays(-(dow - 1))
+            current_date = current_date.AddDays(-((dow + 6) Mod 7))
         End If
         schedEst.dStartDate = current_date
 
