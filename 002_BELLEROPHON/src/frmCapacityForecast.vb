@@ -329,7 +329,7 @@ Public Class frmCapacityForecast
                             iunitFPnotTot0 = iunitFPnotTot0 + recServices.Fields("cNT").Value
 
                             Try
-                                recFlatpack.MoveNext()
+                                recServices.MoveNext()
                             Catch exp As Exception
                             End Try
 
