@@ -115,6 +115,7 @@ Public Class frmCapacityForecastTabs
         GridView3.Columns("oCODE").Visible = False
         GridView3.Columns("Progress Level").Visible = True
         GridView3.Columns("oORDER").Visible = False
+        rsTemp.Close()
 
     End Sub
 
@@ -273,6 +274,7 @@ Public Class frmCapacityForecastTabs
 
         GridView1.Columns(0).Visible = False
         actquerieslbl.Text = "Active Queries: " & GridView1.RowCount.ToString
+        rsTemp.Close()
 
     End Sub
 
@@ -498,6 +500,7 @@ Public Class frmCapacityForecastTabs
                         Next
 
                     End If
+                    ndate.Close()
                 Else
                     startDate = startDate.AddDays(1)
                 End If
@@ -516,7 +519,7 @@ Public Class frmCapacityForecastTabs
         SQLstring = SQLstring & " s3ORDERINFO AS i ON i.sORDERID = o.sORDERID LEFT OUTER JOIN "
         SQLstring = SQLstring & " s3ORDERTYPE x on o.sORDERID=x.sORDID LEFT OUTER JOIN "
         SQLstring = SQLstring & " s3ORDERPROGRESS  ON   s3ORDERPROGRESS.SYSID = o.sDETPROG "
-        SQLstring = SQLstring & " WHERE (" & productTypeStr & " "
+        SQLstring = SQLstring & " WHERE ((" & productTypeStr & ") "
 
         SQLstring = SQLstring & " " & orderTypeStr & " "
         SQLstring = SQLstring & " ) AND (isnull(oORDER,0)  =0 OR isnull(oORDER,0) " & operatorStr & " " & progressStr & ") "
