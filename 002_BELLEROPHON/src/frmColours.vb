@@ -728,10 +728,10 @@ Public Class frmColours
                         If myChecker.RecordCount < 1 Then
                             Try
                                 AddColour(myProds.Fields("sSTOCKID").Value, lvColours.SelectedItems(0).SubItems(4).Text)
+                                lvChanges.Items.Add("OK. Colour was added to a " + myProds.Fields("sOURCODE").Value)
                             Catch ex As Exception
                                 lvChanges.Items.Add("ERROR. There was a problem in adding the Colour to a " + myProds.Fields("sOURCODE").Value)
                             End Try
-                            lvChanges.Items.Add("OK. Colour was added to a " + myProds.Fields("sOURCODE").Value)
                         Else
                             'Already Exists Message
                             lvChanges.Items.Add("* Colour was not added to a " + myProds.Fields("sOURCODE").Value + " as it already exists.")
