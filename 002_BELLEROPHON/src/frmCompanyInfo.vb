@@ -175,8 +175,7 @@ Public Class frmCompanyInfo
         myDialog.Filter = "Picture Files (*.bmp;*.gif;*.jpg;*.wmf;*.emf;*.tif)|*.bmp;*.gif;*.jpg;*.wmf;*.emf;*.tif"
         myDialog.Title = "Select the Image to Add"
         myDialog.InitialDirectory = cnstFILEPATH
-        myDialog.ShowDialog()
-        If myDialog.FileName <> "" Then
+        If myDialog.ShowDialog() = DialogResult.OK AndAlso myDialog.FileName <> "" Then
             ' The file is stored against the current compID, so a company row with that ID has to
             ' exist for it to be saved.
             PutFileIntoDB("ICOMPANYLOGO", "AGCOMPANYINFORMATION", "SYSCOMPANYID = " & compID, myDialog.FileName, myDad)

@@ -109,7 +109,7 @@ BadExit:
 
     Private Sub PictureBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         Dim fs As FileStream
-        If OpenFileDialog1.ShowDialog() = DialogResult.Cancel And OpenFileDialog1.FileName = "" Then GoTo BadExit
+        If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Or OpenFileDialog1.FileName = "" Then GoTo BadExit
 
         Try
             fs = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)

@@ -650,9 +650,7 @@ Public Class frmStockStructure
         myDialog.Filter = "Picture Files (*.bmp;*.gif;*.jpg;*.wmf;*.emf;*.tif)|*.bmp;*.gif;*.jpg;*.wmf;*.emf;*.tif"
         myDialog.Title = "Select the Image to Add"
         myDialog.InitialDirectory = s3GBCode.cnstFILEPATH
-        myDialog.ShowDialog()
-
-        If Not (myDialog.FileName = "") Then
+        If myDialog.ShowDialog() = DialogResult.OK AndAlso Not (myDialog.FileName = "") Then
 
             If s3GBCode.cMsgBox("Yes", "No", "Are you sure you want to Add the Image to this Item?", "Confirm Adding Image") = 1 Then
                 Try
