@@ -163,8 +163,8 @@ Public Class frmCredit
                     myID = "SO" & myRs.Fields("MAINORD").Value.ToString
 
                     myLoadOrder = New ListViewItem(myID)
-                    myLoadOrder.SubItems.Add(myRs.Fields("NAME").Value)
-                    myLoadOrder.SubItems.Add(myRs.Fields("OUTLET").Value)
+                    myLoadOrder.SubItems.Add(FixNull(myRs.Fields("NAME").Value))
+                    myLoadOrder.SubItems.Add(FixNull(myRs.Fields("OUTLET").Value))
                     myLoadOrder.Tag = myRs.Fields("MAINORD").Value.ToString
 
                     Me.lvOrders.Items.AddRange(New ListViewItem() {myLoadOrder})
@@ -174,6 +174,7 @@ Public Class frmCredit
             ' The list was cleared above, so a search with no match shows an empty list and
             ' "Orders (0)".
             Me.lblSOOrderCount.Text = "Orders (" & myRs.RecordCount.ToString & ")"
+            myRs.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Showing the Orders.", "Error", False, False)
         End Try
@@ -349,11 +350,11 @@ Public Class frmCredit
                 myNetValue = 0
                 myQty = myRs.Fields("sQTY").Value.ToString
                 myLine = New ListViewItem(myQty)
-                myLine.SubItems.Add(myRs.Fields("sOURCODE").Value)
-                myLine.SubItems.Add(myRs.Fields("hCODE").Value)
-                myLine.SubItems.Add(myRs.Fields("sDESCRIPTION").Value)
-                myLine.SubItems.Add(myRs.Fields("rRANGENAME").Value)
-                myLine.SubItems.Add(myRs.Fields("cNAME").Value)
+                myLine.SubItems.Add(FixNull(myRs.Fields("sOURCODE").Value))
+                myLine.SubItems.Add(FixNull(myRs.Fields("hCODE").Value))
+                myLine.SubItems.Add(FixNull(myRs.Fields("sDESCRIPTION").Value))
+                myLine.SubItems.Add(FixNull(myRs.Fields("rRANGENAME").Value))
+                myLine.SubItems.Add(FixNull(myRs.Fields("cNAME").Value))
                 ' Net value is quantity times the list price less sTotalDisc, the discount per unit. For
                 ' example, 3 × (15.00 − 2.50) gives 37.5.
                 myNetValue = myRs.Fields("sQTY").Value * (myRs.Fields("sLIST").Value - myRs.Fields("sTotalDisc").Value)
