@@ -410,7 +410,8 @@ Public Class frmCurrency
                 Try
                     comNew.ExecuteScalar()
                 Catch ex As Exception
-
+                    s3GBCode.cMsgBoxOK("Ok", "Error Removing the Currency.", "Error", True, True)
+                    Exit Sub
                 End Try
                 'audit
                 sSql = "INSERT INTO agCURRENCIESAUDIT (SYSCURRAUDIT,iUSERID,dDATETIME,sDESC,SYSCURRENCIES) VALUES ("
