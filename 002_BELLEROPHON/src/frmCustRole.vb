@@ -17,8 +17,8 @@ Public Class frmCustRole
     Private custType As String = ""
     Public bSysMenu As Boolean = True
     ''' <summary>
-    ''' This is the last lbCustType index accepted in edit mode, and it is restored outside edit
-    ''' mode.
+    ''' This is the last lbCustType index accepted in edit mode or shown for a focused role, and it
+    ''' is restored outside edit mode.
     ''' </summary>
     Private iCust As Integer = -1
     Private blnChange As Boolean = False
@@ -51,11 +51,10 @@ Public Class frmCustRole
                           ByVal idField As String) As Integer
         Dim rstGet As New ADODB.Recordset
         Dim mySQLstring As String
-        ' An empty value gives LIKE '%%', which matches every non-null value. So the ID of
-        ' whichever row the query returns first comes back, not 0. A blank customer type in
+        ' An empty value matches no row, so 0 comes back. A blank customer type in
         ' InsertRoleInfo resolves this way.
         If value.Length = 0 Then
-            mySQLstring = "Select " & idField & " from " & table & " where " & column & " like '%" & value & "%'"
+            mySQLstring = "Select " & idField & " from " & table & " where 1 = 0"
         Else
             ' Quotes are doubled, so O'Neil is sent as 'O''Neil'. No match returns 0, and callers
             ' write that 0 straight into staff, role and type IDs.
@@ -65,11 +64,12 @@ Public Class frmCustRole
 
         rstGet.Open(mySQLstring)
         If rstGet.EOF Then
-            Return 0
+            getID = 0
         Else
             rstGet.MoveFirst()
-            Return CInt(rstGet.Fields(idField).Value)
+            getID = CInt(rstGet.Fields(idField).Value)
         End If
+        rstGet.Close()
     End Function
     Sub popDropDowns()
         lsbCustName.Items.Clear()
@@ -565,12 +565,12 @@ Public Class frmCustRole
             Dim rwChildRow As DataRow = gridViewRolesAssigned.GetDataRow(gridViewRolesAssigned.FocusedRowHandle)
 
             Dim iCustType As Long = getID("s3CUSTOMERTYPES", "DESCRIPTION", CStr(rwChildRow("Customer Type")), "SYSID")
+            Dim iRoleID As Long = getID("agJobRoles", "sJobRole", s3GBCode.FixNull(rwChildRow("Job Role")), "sysJobRoles")
 
             Dim sSQL As String
-            ' The delete is keyed on staff and customer type only. Every role that staff member
-            ' holds for that type is removed, but only the focused grid row is dropped from the
-            ' view.
-            sSQL = "DELETE FROM agCUSTSTAFFDEFAULT WHERE STAFFID=" & rwRow(0).ToString & " AND iCUSTTYPE=" & iCustType.ToString
+            ' The delete is keyed on staff, customer type and role, so only the default row for
+            ' the focused grid row is removed.
+            sSQL = "DELETE FROM agCUSTSTAFFDEFAULT WHERE STAFFID=" & rwRow(0).ToString & " AND iCUSTTYPE=" & iCustType.ToString & " AND iROLEID=" & iRoleID.ToString
 
             myExec.CommandText = sSQL
             myExec.Connection = myDad.myOleConnection
@@ -689,6 +689,8 @@ Public Class frmCustRole
 
     Private Sub btnStaffSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStaffSearch.Click
         If custID = 0 Then
+            lsbCustName.Items.Clear()
+            lsbCustID.Items.Clear()
             ' Quotes are doubled because the text goes into LIKE literals in both queries.
             Dim strSearch As String = Replace(TextEdit1.Text, "'", "''")
             Dim i As Integer = numFound("s3Customer, s3CustomerAddresses", "Name", "Name Like '%" & strSearch & "%' AND Delivery = 'Y' and s3CUSTOMER.SYSID = s3CUSTOMERADDRESSES.CUSTOMERID")
@@ -752,7 +754,7 @@ Public Class frmCustRole
         Dim iRoleID As Integer = getID("agJobRoles", "sJobRole", CStr(lsbRoleName.SelectedValue), "sysJobRoles")
         Dim myDelete As String
         ' The customer ID is added once as the only parameter and stays on myInsert for the COUNT,
-        ' the DELETE and both INSERTs. Each of those texts must keep exactly one "?", and it must
+        ' the sysID lookup, the DELETE and both INSERTs. Each of those texts must keep exactly one "?", and it must
         ' stand for the customer ID.
         myInsert.Parameters.AddWithValue("?", myMum.lblSYSID.Text)
         myInsert.CommandText = "SELECT COUNT(iCustID) as numFound FROM agCustStaffAssign WHERE iCustID = ? and iRoleID = " & iRoleID
@@ -766,10 +768,12 @@ Public Class frmCustRole
                 'Delete the existing record
                 myDelete = "Delete from agCustStaffAssign where iCustID = ?"
                 myDelete &= " and iRoleID = " & iRoleID
-                myInsert.CommandText = myDelete
                 Try
+                    myInsert.CommandText = "SELECT TOP 1 sysID FROM agCustStaffAssign WHERE iCustID = ? and iRoleID = " & iRoleID
+                    Dim iDelID As Integer = CInt(myInsert.ExecuteScalar())
+                    myInsert.CommandText = myDelete
                     myInsert.ExecuteScalar()
-                    Call s3GBCode.audit(CInt(myDad.UserId), "agCustStaffAssign", "Delete", iRoleID, myDad)
+                    Call s3GBCode.audit(CInt(myDad.UserId), "agCustStaffAssign", "Delete", iDelID, myDad)
                 Catch exc As Exception
                     MsgBox("Error deleting from CustStaffAssign", MsgBoxStyle.Critical, "Error")
                 End Try
@@ -1057,9 +1061,9 @@ Public Class frmCustRole
             ' A "No Customer" type matches nothing and gives 0, which is the type ID the area
             ' lookup then uses.
             Dim iCust As Long = (getID("s3CUSTOMERTYPES", "DESCRIPTION", s3GBCode.FixNull(rwParentRow("Customer Type")), "SYSID"))
-            ' There is no role filter here. When one staff member has several roles for one
-            ' customer type, the areas come from whichever row TOP 1 returns.
-            Dim strArea = GetDataField("agCUSTSTAFFDEFAULT", "sAREA", "STAFFID=" & rwChildRow(0).ToString & " AND iCustType=" & iCust.ToString)
+            ' The role filter picks the focused role's row when one staff member has several
+            ' roles for one customer type.
+            Dim strArea = GetDataField("agCUSTSTAFFDEFAULT", "sAREA", "STAFFID=" & rwChildRow(0).ToString & " AND iCustType=" & iCust.ToString & " AND iRoleID=" & getID("agJobRoles", "sJobRole", s3GBCode.FixNull(rwParentRow("Job Role")), "sysJobRoles").ToString)
             ' A Nothing result leaves the area check states as they were.
             If Not (strArea Is Nothing) Then
                 Dim e1 As DevExpress.XtraEditors.BaseCheckedListBoxControl.CheckedIndexCollection
@@ -1075,9 +1079,11 @@ Public Class frmCustRole
                     Next
                 Next
             End If
+            blnChange = True
             For i As Integer = 0 To lbCustType.ItemCount - 1
                 If lbCustType.Items(i) = s3GBCode.FixNull(rwParentRow("Customer Type")) Then lbCustType.SelectedIndex = i
             Next
+            blnChange = False
         Catch exc As Exception
 
         End Try
