@@ -284,10 +284,10 @@ Partial Public Class frmCustServ
         ' The grid is locked during an edit so the focused row, which the save path may delete,
         ' stays the same job.
         myPage.gridJobs.Enabled = False
-        tpSched.PageEnabled = True
-        tpMaint.PageEnabled = True
-        tpManage.PageEnabled = True
-        tpSummary.PageEnabled = True
+        tpSched.PageEnabled = False
+        tpMaint.PageEnabled = False
+        tpManage.PageEnabled = False
+        tpSummary.PageEnabled = False
 
     End Sub
 
@@ -450,6 +450,8 @@ Partial Public Class frmCustServ
             Select Case listViewChart.ItemLinks(listViewChart.ItemIndex).Caption
                 Case "Area"
                     myPage.ChangeChartType(ViewType.Area3D)
+                Case "Bar"
+                    myPage.ChangeChartType(ViewType.Bar3D)
                 Case "Full Stacked Spline Area"
                     myPage.ChangeChartType(ViewType.FullStackedSplineArea3D)
                 Case "Line"
@@ -482,7 +484,6 @@ Partial Public Class frmCustServ
                     myPage.ChangeChartType(ViewType.RadarLine)
                 Case "Radar Point"
                     myPage.ChangeChartType(ViewType.RadarPoint)
-                    myPage.ChangeChartType(ViewType.Pie)
             End Select
         End If
     End Sub

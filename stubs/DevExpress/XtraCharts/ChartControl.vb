@@ -22,6 +22,7 @@ Namespace DevExpress.XtraCharts
         RadarArea
         RadarLine
         RadarPoint
+        Bar3D
         StackedBar3D
         Line3D
         StepLine3D
