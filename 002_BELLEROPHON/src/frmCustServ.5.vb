@@ -42,6 +42,7 @@ Partial Public Class frmCustServ
             repositoryStatus.Items.Clear()
             repositoryPriority.Items.Clear()
             repositoryReqStaff.Items.Clear()
+            repositoryReqCust.Items.Clear()
             arrCust.Clear()
             arrStaff.Clear()
             arrStaffTo.Clear()
