@@ -27,7 +27,7 @@ Partial Public Class frmCustServ
         If repositoryGivenTo.Items.Contains(comboboxRibbonGivenTo.EditValue) Then
             ' The combo items and arrStaffTo are parallel lists: the item's position in
             ' repositoryGivenTo picks the staff id. Both must be filled in the same order.
-            sFilter &= " AND agHELPDESKJOBS.iASSIGNEDTO=" & arrStaffTo(repositoryGivenTo.Items.IndexOf(comboboxRibbonGivenTo.EditValue)).ToString
+            sFilter &= " AND agHELPDESKJOBS.iASSIGNEDTO " & myGivenOp & " " & arrStaffTo(repositoryGivenTo.Items.IndexOf(comboboxRibbonGivenTo.EditValue)).ToString
         End If
 
 
@@ -388,10 +388,11 @@ Partial Public Class frmCustServ
 
     Private Sub bttnThisMonth_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bttnThisMonth.ItemClick
         Cursor.Current = Cursors.WaitCursor
-        dtFromMonth.EditValue = "Jan"
+        dtFromMonth.EditValue = DateTime.Now.ToString("MMM", System.Globalization.CultureInfo.InvariantCulture)
         dtYearFrom.EditValue = DateTime.Now.Year
-        dtToMonth.EditValue = "Dec"
+        dtToMonth.EditValue = DateTime.Now.ToString("MMM", System.Globalization.CultureInfo.InvariantCulture)
         dtYearTo.EditValue = DateTime.Now.Year
+        Cursor.Current = Cursors.Arrow
     End Sub
 
     Private Sub bttnThisYear_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bttnThisYear.ItemClick
