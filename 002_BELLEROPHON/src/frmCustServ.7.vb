@@ -130,6 +130,7 @@ Partial Public Class frmCustServ
 
         'Check to make sure there is something to export
         If myJobGrid.RowCount > 0 Then
+            Dim objBellerophonWriter As IO.StreamWriter = Nothing
 
             Try
 
@@ -211,7 +212,6 @@ Partial Public Class frmCustServ
 
 
                 'Bellerophon File. Create a new file
-                Dim objBellerophonWriter As IO.StreamWriter
 
                 objBellerophonWriter = My.Computer.FileSystem.OpenTextFileWriter(SaveFileDialog1.FileName, False)
 
@@ -261,16 +261,19 @@ Partial Public Class frmCustServ
 
                         For myColumnCounter = 0 To myJobGrid.Columns.Count - 1
 
+                            myField = myJobGrid.Columns(myColumnCounter).Name.Substring(3, myJobGrid.Columns(myColumnCounter).Name.Length - 3)
+                            If myField = "Desc1" Or myField = "Desc2" Then Continue For
+
                             If myColumnCounter = myJobGrid.Columns.Count - 1 Then
                                 Try
-                                    myBellerophonFile += Trim(myRow.Item(myJobGrid.Columns(myColumnCounter).VisibleIndex))
+                                    myBellerophonFile += Trim(myRow.Item(myJobGrid.Columns(myColumnCounter).FieldName))
                                 Catch ex As Exception
                                     myBellerophonFile += " -- "
                                 End Try
 
                             Else
                                 Try
-                                    myBellerophonFile += Trim(myRow.Item(myJobGrid.Columns(myColumnCounter).VisibleIndex)) + ", "
+                                    myBellerophonFile += Trim(myRow.Item(myJobGrid.Columns(myColumnCounter).FieldName)) + ", "
                                 Catch ex As Exception
                                     myBellerophonFile += " -- , "
                                 End Try
@@ -302,8 +305,8 @@ Partial Public Class frmCustServ
                         myExternalResultsText = GetDataField("agHELPDESKJOBS", "sNOTES", "iJOBNO=" + myRow("Job No").ToString)
 
 
-                        myFormattedBellerophonFile += myExternalFile + myExternalResultsText + Environment.NewLine + Environment.NewLine
                         myExternalFile += "-------------------------------------------------------"
+                        myFormattedBellerophonFile += myExternalFile + myExternalResultsText + Environment.NewLine + Environment.NewLine
 
                         myRTFDOC += myExternalFile
 
@@ -325,6 +328,7 @@ Partial Public Class frmCustServ
                 cMsgBoxOK("Ok", "The List was Exported Successfully.", "Export Complete", False, False)
 
             Catch ex As Exception
+                If objBellerophonWriter IsNot Nothing Then objBellerophonWriter.Close()
                 cMsgBoxOK("Ok", "The List was not Exported. Ensure that the file is not in use", "Error", False, False)
             End Try
         End If
@@ -345,7 +349,7 @@ Partial Public Class frmCustServ
     'InfoSearch
     Private Sub repoInfoSearch_ButtonPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repoInfoSearch.ButtonPressed
         Dim myEdit As DevExpress.XtraEditors.BaseEdit = CType(sender, DevExpress.XtraEditors.BaseEdit)
-        Dim bSearch As String = myEdit.EditValue.ToString
+        Dim bSearch As String = Convert.ToString(myEdit.EditValue)
         InfoSearch(bSearch)
     End Sub
 
@@ -381,7 +385,7 @@ Partial Public Class frmCustServ
     'Legacy Search
     Private Sub repolegacysearch_ButtonPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles repolegacysearch.ButtonPressed
         Dim myEdit As DevExpress.XtraEditors.BaseEdit = CType(sender, DevExpress.XtraEditors.BaseEdit)
-        Dim sSearch As String = myEdit.EditValue.ToString()
+        Dim sSearch As String = Convert.ToString(myEdit.EditValue)
 
         legSearch(sSearch)
 
@@ -411,12 +415,12 @@ Partial Public Class frmCustServ
 
     Private Sub bttnFindSimilar_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bttnFindSimilar.ItemClick
 
+        Dim rst As Recordset = Nothing
         Try
             Dim num As Object
             Dim extr As String
             Dim arr As ArrayList
             Dim syssubj As String
-            Dim rst As Recordset
             Dim sub_da As OleDb.OleDbDataAdapter
             Dim sub_dt As DataTable
             Dim extr_da As OleDb.OleDbDataAdapter
@@ -536,6 +540,7 @@ Partial Public Class frmCustServ
             End If
 
         Catch ex As Exception
+            If rst IsNot Nothing AndAlso rst.State <> ObjectStateEnum.adStateClosed Then rst.Close()
             cMsgBoxOK("OK", "Error finding similar jobs", "Error", False, False)
         End Try
 
