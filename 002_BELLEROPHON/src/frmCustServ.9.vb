@@ -45,7 +45,7 @@ Partial Public Class frmCustServ
                     ' so the server must read that order.
                     sSearchString = " AND " & myField & ">='" & Now.Month.ToString & "/01/" & Now.Year.ToString & "' AND " & myField & "<'" & Now.AddDays(1).Month.ToString & "/" & Date.DaysInMonth(Now.AddDays(1).Year, Now.AddDays(1).Month).ToString & "/" & Now.AddDays(1).Year.ToString & "'"
                 Case 1
-                    sSearchString = " AND " & myField & ">='" & Now.AddMonths(-1).Month.ToString & "/01/" & Now.AddMonths(-1).Year.ToString & "' AND " & myField & "<'" & Now.AddDays(1).AddMonths(-1).Month.ToString & "/" & Date.DaysInMonth(Now.AddDays(1).AddMonths(-1).Year, Now.AddDays(1).AddMonths(-1).Month).ToString & "/" & Now.AddDays(1).AddMonths(-1).Year.ToString & "'"
+                    sSearchString = " AND " & myField & ">='" & Now.AddMonths(-1).Month.ToString & "/01/" & Now.AddMonths(-1).Year.ToString & "' AND " & myField & "<'" & Now.Month.ToString & "/01/" & Now.Year.ToString & "'"
                 Case 2
                     ' Current calendar year: from 1 January up to, not including, 1 January of
                     ' next year.
@@ -247,6 +247,7 @@ Partial Public Class frmCustServ
         Dim sControlName As String = sender.properties.name.ToString
         ' "Sept" is changed to "Sep" so the three-letter month parses in CDate.
         If dtToMonth.EditValue = "Sept" Then dtToMonth.EditValue = "Sep"
+        If dtFromMonth.EditValue = "Sept" Then dtFromMonth.EditValue = "Sep"
         ' Dates are built from the month abbreviation, so day/month order does not affect these
         ' two parses.
         Dim myDateTo As Date = CDate("01/" & dtToMonth.EditValue & "/" & dtYearTo.EditValue)
@@ -260,6 +261,7 @@ Partial Public Class frmCustServ
                 myDateTo = CDate("01/" & sender.Text & "/" & dtYearTo.EditValue)
 
             Case "repFordtFromMonth"
+                If sender.text = "Sept" Then sender.text = "Sep"
                 myDateFrom = CDate("01/" & sender.Text & "/" & dtYearFrom.EditValue)
 
             Case "repFordtYearFrom"
