@@ -608,7 +608,7 @@ Public Class frmCustServ3
 
         blnFound = False
 
-        For iAloop = 0 To myFilter.gridviewJobs.RowCount - 2
+        For iAloop = 0 To myFilter.gridviewJobs.RowCount - 1
             myRowData = myFilter.gridviewJobs.GetDataRow(iAloop)
 
             If (myRowData.Item("Job No").ToString = Me.txtFindJobNo.EditValue) = True Then
