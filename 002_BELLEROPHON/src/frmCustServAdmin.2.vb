@@ -183,6 +183,7 @@ Partial Public Class frmCustServAdmin
         Dim myRowUserID As Long
         myRowIndex = Me.GridView1.FocusedRowHandle
         myUserRow = GridView1.GetRow(CInt(myRowIndex))
+        If myUserRow Is Nothing Then Exit Sub
         myFName = myUserRow.Forename.ToString
         mySName = myUserRow.Surname.ToString
         myRowUserID = myUserRow.UserID
