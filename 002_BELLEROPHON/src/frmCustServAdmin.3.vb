@@ -167,10 +167,12 @@ Partial Public Class frmCustServAdmin
                     End Using
                 Catch myerror As Exception
                     cMsgBoxOK("Ok", "Error Removing " + sTypeName, "Error", False, False)
+                    PopTypeList()
+                    Exit Sub
                 End Try
 
-                ' This runs in its own Try, so sub types keyed on myID are still deleted when the
-                ' main delete failed. A failure here does not undo the main delete.
+                ' This runs in its own Try, and only once the main delete has succeeded. A
+                ' failure here does not undo the main delete.
                 Try
                     myDad = myDad
                     mySQLString = "DELETE FROM agHELPDESKSUB WHERE iMAINID=" + myID
