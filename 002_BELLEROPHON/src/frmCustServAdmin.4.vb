@@ -70,6 +70,7 @@ Partial Public Class frmCustServAdmin
 
         myexec.Connection = myDad.myOleConnection
         Dim myLoop As Long
+        Dim blnFailed As Boolean = False
 
         ' Each row is saved with its own UPDATE, and an error on one row does not stop the others.
         ' The iDEPTID condition means a row ID from another department updates nothing.
@@ -84,10 +85,14 @@ Partial Public Class frmCustServAdmin
             Try
                 myexec.ExecuteScalar()
             Catch ex As Exception
-
+                blnFailed = True
             End Try
         Next
-        BtnSave.Enabled = False
+        If blnFailed Then
+            s3GBCode.cMsgBoxOK("OK", "Some rows could not be saved.", "Error", False, False)
+        Else
+            BtnSave.Enabled = False
+        End If
 
     End Sub
     Private Sub PopTypeListDays()
@@ -224,7 +229,9 @@ Partial Public Class frmCustServAdmin
         txtUrgent.Text = ""
         ' Discards edits by reloading the stored targets for the focused sub type. The boxes stay
         ' empty if none are stored.
-        PopDays(GVsubTypes.GetDataRow(GVsubTypes.FocusedRowHandle).Item("SYSHELPDESKSUB"))
+        If GVsubTypes.FocusedRowHandle >= 0 Then
+            PopDays(GVsubTypes.GetDataRow(GVsubTypes.FocusedRowHandle).Item("SYSHELPDESKSUB"))
+        End If
 
 
         BtnSaveDays.Enabled = False
@@ -239,6 +246,8 @@ Partial Public Class frmCustServAdmin
         If s3GBCode.CanUserAccess(myDad, Me.Name, sender.name, myDad.userid.tostring, False) = False Then
 
         Else
+
+            If GVsubTypes.FocusedRowHandle < 0 Then Exit Sub
 
             If Not IsNumeric(txtVlow.Text) Or Not IsNumeric(txtLow.Text) Or Not IsNumeric(txtMed.Text) Or Not IsNumeric(txtHigh.Text) Or Not IsNumeric(txtVhigh.Text) Or Not IsNumeric(txtUrgent.Text) Then
                 s3GBCode.cMsgBoxOK("OK", "Please enter valid numbers for the 6 levels", "Error", False, False)
