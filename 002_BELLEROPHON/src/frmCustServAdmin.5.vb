@@ -82,6 +82,7 @@ Partial Public Class frmCustServAdmin
             Dim blnCheck As Boolean = True
             Dim blnShow As Boolean = False
             For i = 0 To CShort(deptgridview.RowCount - 1)
+                blnCheck = True
                 If deptgridview.GetRowCellValue(i, "Department Enabled") = False Then
                     mySQL = "SELECT COUNT (SYSID) FROM s3STAFFDEPARTMENTS WHERE DeptEnabled='True'"
                     myCom.CommandText = mySQL
@@ -102,6 +103,7 @@ Partial Public Class frmCustServAdmin
                     Try
                         myCom.ExecuteScalar()
                     Catch ex As Exception
+                        cMsgBoxOK("OK", "There has been an error saving the changes.", "Error", True, True)
 
                     End Try
                 Else
@@ -133,6 +135,8 @@ Partial Public Class frmCustServAdmin
                 Try
                     Dim tmp As Integer = myCom.ExecuteScalar
                 Catch ex As Exception
+                    cMsgBoxOK("OK", "There has been an error saving the changes.", "Error", True, True)
+                    Exit Sub
 
                 End Try
                 Dim myCom1 As New OleDbCommand
@@ -237,6 +241,7 @@ Partial Public Class frmCustServAdmin
 
     Private Sub btnDelStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelStatus.Click
         Dim drStatus As DataRow = grdViewJobStatus.GetDataRow(grdViewJobStatus.FocusedRowHandle)
+        If drStatus Is Nothing Then Exit Sub
         If checkStatus(drStatus("SYSHELPDESKSTATUS")) Then
             If cMsgBox("Confirm", "Cancel", "Confirm you want to delete job status " & drStatus("Status") & "?", "Confirm Delete", False, False) = MsgBoxResult.Ok Then
                 Dim myCom As OleDbCommand
@@ -285,6 +290,7 @@ Partial Public Class frmCustServAdmin
                         myCom.ExecuteScalar()
                     Next
                     myMum.PopulateFilters()
+                    Call popJobStatus()
                 Catch eX As Exception
                     cMsgBoxOK("OK", "There has been an error saving the changes.", "Error", True, True)
                 End Try
