@@ -26,15 +26,18 @@ Partial Public Class frmCustServJobs
         & "WHERE iDEPTID= " & myDeptID & " ORDER BY iORDER, SYSHELPDESKMAIN"
         myOleCommand.CommandText = SQLStr
         Dim myOleReader As OleDbDataReader = myOleCommand.ExecuteReader
-        While myOleReader.Read()
-            Dim dc As New DataColumn
-            dc.DataType = GetType(String)
-            dc.ColumnName = myOleReader("sDESC")
-            dc.Caption = myOleReader("sDESC")
-            dtData.Columns.Add(dc)
-            bCustomFields = True
-        End While
-        myOleReader.Close()
+        Try
+            While myOleReader.Read()
+                Dim dc As New DataColumn
+                dc.DataType = GetType(String)
+                dc.ColumnName = myOleReader("sDESC")
+                dc.Caption = myOleReader("sDESC")
+                dtData.Columns.Add(dc)
+                bCustomFields = True
+            End While
+        Finally
+            myOleReader.Close()
+        End Try
         If bCustomFields = True Then
             For Each DR As DataRow In dtData.Rows
                 iInfoID = DR("JobInfo ID")
