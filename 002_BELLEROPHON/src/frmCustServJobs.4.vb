@@ -303,9 +303,9 @@ Partial Public Class frmCustServJobs
                         radiogroupRequest.SelectedIndex = 1
                     Else
                         Try
-                            ' If Request From is null, converting it to text throws. The empty
-                            ' Catch then leaves the previous job's requester showing.
-                            comboboxRequest.Text = drSelRow("Request From")
+                            ' A null Request From is shown as empty text, so the previous job's
+                            ' requester does not stay showing.
+                            comboboxRequest.Text = FixNull(drSelRow("Request From"))
                         Catch ex As Exception
 
                         End Try
