@@ -29,16 +29,16 @@ Partial Public Class frmCustServJobs
         ' In update mode the single-choice combos and their selections are kept and only made
         ' editable below. All other panels are always rebuilt.
         If blnUpdate = False Then
-            pnlSingleType.Controls.Clear()
+            ClearPanelControls(pnlSingleType)
             pnlSingleType.Size = New System.Drawing.Size(420, 63)
             pnlSingleType.Location = New System.Drawing.Point(0, 146)
+            pnlSingleType.Height = 84
         End If
         pnlTxtBox.Height = 92
-        pnlSingleType.Height = 84
         pnlMultiType.Height = 106
 
-        pnlTxtBox.Controls.Clear()
-        pnlMultiType.Controls.Clear()
+        ClearPanelControls(pnlTxtBox)
+        ClearPanelControls(pnlMultiType)
 
         adoTemp = New Recordset
         mySQLString = "SELECT SYSHELPDESKMAIN, sDESC, sTYPE FROM agHELPDESKMAIN WHERE iDEPTID= " & myDeptID.ToString & " ORDER BY iORDER, SYSHELPDESKMAIN"
@@ -268,6 +268,23 @@ Partial Public Class frmCustServJobs
             Catch ex
             End Try
         End If
+        adoTemp.Close()
+    End Sub
+    Private Sub ClearPanelControls(ByVal myPanel As Control)
+        Dim myControl As Control
+        Dim myLabelFont As Font
+        For iIndex As Integer = myPanel.Controls.Count - 1 To 0 Step -1
+            myControl = myPanel.Controls(iIndex)
+            myLabelFont = Nothing
+            If TypeOf myControl Is LabelControl Then
+                myLabelFont = myControl.Font
+            End If
+            myControl.Dispose()
+            If myLabelFont IsNot Nothing Then
+                myLabelFont.Dispose()
+            End If
+        Next
+        myPanel.Controls.Clear()
     End Sub
     Private Sub PopComboBox(ByVal myWhere As String, ByVal myComboList As ComboBoxEdit)
         Dim adoTemp As Recordset
@@ -330,8 +347,8 @@ Partial Public Class frmCustServJobs
     End Sub
     ''' <summary>
     ''' Returns False when validation fails or the user declines to save with blank notes, and True
-    ''' otherwise. A failed insert or reminder update is reported only by a message box and still
-    ''' returns True.
+    ''' otherwise. A failed insert is reported by a message box and returns False. A failed
+    ''' reminder update is reported only by a message box and still returns True.
     ''' </summary>
     Public Function InsertNewJob() As Boolean
         Dim lngJobInfoID, lngStaff, lngCustomer, lngPriority, lngNewSeed, lngStatus, lngJobNo As Long
@@ -441,6 +458,7 @@ Partial Public Class frmCustServJobs
                     myexec.ExecuteNonQuery()
                 Catch ex As Exception
                     cMsgBoxOK("Ok", "There was an Error Inserting the Job Information.", "Error", False, False)
+                    Return False
                 End Try
 
                 ' The reminder is set by a separate update on the row keyed by lngNewSeed, and
