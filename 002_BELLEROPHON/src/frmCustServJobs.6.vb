@@ -43,9 +43,9 @@ Partial Public Class frmCustServJobs
 
         ' The cursor type is 1 (keyset) and the lock type is -1 (unspecified).
         myRecordSet.Open(strSQL, myDad.myConnection, 1, -1)
-        ' The match is expected to return a row. A null EMAIL is the only case that leads to the
-        ' "doesn't have an Email Address" message.
-        If myRecordSet.Fields("EMAIL").Value IsNot System.DBNull.Value Then
+        ' No matching staff row or a null EMAIL leads to the "doesn't have an Email Address"
+        ' message.
+        If Not myRecordSet.EOF AndAlso myRecordSet.Fields("EMAIL").Value IsNot System.DBNull.Value Then
             'Exists so Start Email Add footer
 
             strToAddress = CType(myRecordSet.Fields("EMAIL").Value, String)
@@ -173,15 +173,18 @@ Partial Public Class frmCustServJobs
                     strErrorInfo = "No email server can be found."
                 End If
                 insSmtpClient.Host = cnstMailServer
-                Clipboard.SetText("Mail From: " & strFromAddress & ", mail to: " & strToAddress & ", mail server: " & cnstMailServer)
                 ' With a single address added, myEmailColl.ToString gives that address as the
                 ' sender string.
                 insSmtpClient.Send(myEmailColl.ToString, myMail.To.ToString, myMail.Subject, myMail.Body)
                 cMsgBoxOK("Ok", "Assignment Email Sent to " & comboboxAssigned.Text & ".", "Success", False, False)
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Error sending Assignment email to " & comboboxAssigned.Text & "." & System.Environment.NewLine & strErrorInfo, "Error", False, False)
+            Finally
+                myMail.Dispose()
+                insSmtpClient.Dispose()
             End Try
         Else
+            myRecordSet.Close()
             cMsgBoxOK("Ok", comboboxAssigned.Text & " doesn't have an Email Address.", "Email Error", False, False)
             Exit Sub
         End If
@@ -250,7 +253,7 @@ Partial Public Class frmCustServJobs
             strFromName = lookupName.Text
         End If
         myRecordSet.Open(strSQL, myDad.myConnection, 1, -1)
-        If myRecordSet.Fields("EMAIL").Value IsNot System.DBNull.Value Then
+        If Not myRecordSet.EOF AndAlso myRecordSet.Fields("EMAIL").Value IsNot System.DBNull.Value Then
             'Exists so Start Email Add footer
             strToAddress = CType(myRecordSet.Fields("EMAIL").Value, String)
             myRecordSet.Close()
@@ -354,10 +357,14 @@ Partial Public Class frmCustServJobs
                 cMsgBoxOK("Ok", "Confirmation Email Sent to " & strFromName & ".", "Success", False, False)
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Error sending Confirmation email to " & strFromName & ".", "Error", False, False)
+            Finally
+                myMail.Dispose()
+                insSmtpClient.Dispose()
 
 
             End Try
         Else
+            myRecordSet.Close()
             cMsgBoxOK("Ok", strFromName & " doesn't have an Email Address.", "Email Error", False, False)
             Exit Sub
         End If
