@@ -51,7 +51,7 @@ Partial Public Class frmCustServJobs
             sErr = "Est Comp Date"
         End If
         If chkRemind.Checked = True Then
-            If dateeditReminder.EditValue.ToString = "" Then
+            If dateeditReminder.EditValue Is Nothing OrElse dateeditReminder.EditValue.ToString = "" Then
                 blnError = True
                 sErr = "Remind Date"
             End If
@@ -201,7 +201,7 @@ Partial Public Class frmCustServJobs
                 myList = pnlMultiType.Controls(iAloop)
                 With myList.CheckedItems
                     For i = 0 To myList.CheckedItems.Count - 1
-                        sString &= " OR sDESC='" & Replace(.Item(i).ToString, "'", "''") & "'"
+                        sString &= If(sString = "", "", " OR ") & "sDESC='" & Replace(.Item(i).ToString, "'", "''") & "'"
 
                     Next
                 End With
@@ -216,14 +216,17 @@ Partial Public Class frmCustServJobs
                 ' A keyset cursor is used so RecordCount gives a real count.
                 oRs.Open(sDesc, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
-                If oRs.RecordCount > 0 Then
-                    oRs.MoveFirst()
-                    Do While Not oRs.EOF
-                        InsertJobInfo(myJobID, oRs.Fields("SYSHELPDESKSUB").Value.ToString)
-                        oRs.MoveNext()
-                    Loop
-                End If
-                oRs.Close()
+                Try
+                    If oRs.RecordCount > 0 Then
+                        oRs.MoveFirst()
+                        Do While Not oRs.EOF
+                            InsertJobInfo(myJobID, oRs.Fields("SYSHELPDESKSUB").Value.ToString)
+                            oRs.MoveNext()
+                        Loop
+                    End If
+                Finally
+                    oRs.Close()
+                End Try
 
             End If
 
@@ -296,7 +299,7 @@ Partial Public Class frmCustServJobs
                         Dim myRowAt As DataRow = myCustTable.Rows(iAloop)
                         If myRowAt("Customer No") = lookupNo.EditValue Then
                             lCust = myRowAt("Customer No")
-                            mySQLString = "UPDATE agHELPDESKJOBS SET iREQUESTFROM=" & arrRequestFrom(comboboxRequest.SelectedIndex).SYSID.ToString & ", sREQTYPE='Customer' WHERE iJOBNO=" & myRecord("Job No").ToString
+                            mySQLString = "UPDATE agHELPDESKJOBS SET iREQUESTFROM=" & lCust.ToString & ", sREQTYPE='Customer' WHERE iJOBNO=" & myRecord("Job No").ToString
                             myexec.CommandText = mySQLString
                             myexec.Connection = myDad.myOleConnection
                             myexec.ExecuteNonQuery()
