@@ -63,7 +63,7 @@ Partial Public Class frmCustServJobs
 
             End If
         Catch ex As Exception
-
+            cMsgBoxOK("OK", "Error Setting Estimated Completion Date", "Error", False, False)
         End Try
     End Sub
     Private Sub SetEstDateByPriority(ByVal iMaintID As Long)
@@ -313,7 +313,7 @@ Partial Public Class frmCustServJobs
     Private Sub nextJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextJob.Click
         'Go next one job
         If gridviewJobs.FocusedRowHandle >= 0 Then
-            If gridviewJobs.FocusedRowHandle < gridviewJobs.RowCount Then
+            If gridviewJobs.FocusedRowHandle < gridviewJobs.RowCount - 1 Then
                 gridviewJobs.FocusedRowHandle += 1 '1-nextjob
                 gridviewJobs.UnselectRow(gridviewJobs.FocusedRowHandle - 1)
                 gridviewJobs.SelectRow(gridviewJobs.FocusedRowHandle)
@@ -416,6 +416,7 @@ Partial Public Class frmCustServJobs
             myNewForm.Controls.Add(myNewTextBox)
 
             myNewForm.ShowDialog()
+            myNewForm.Dispose()
 
         Catch ex As Exception
 
