@@ -146,6 +146,7 @@ Partial Public Class frmCustServLog
         ' Without a job number there is nothing to show on other tabs, so selection is sent back
         ' to tpNewAmend.
         If txtJobNo.Text = "" Then
+            e.Cancel = e.TabPage IsNot tpNewAmend
             tcCustServLog.SelectedTab = tpNewAmend
         End If
     End Sub
@@ -211,6 +212,7 @@ Partial Public Class frmCustServLog
             lblDaysToComp.Text = myDays.Fields("cDAYS").Value
             Call CalcDaysToComp()
         End If
+        myDays.Close()
     End Sub
 
     ''' <summary>
@@ -219,9 +221,8 @@ Partial Public Class frmCustServLog
     ''' gives 0.6, rounded to 1, so 3 + 2 = 5, and 2 days gives 2 + 0 = 2.
     ''' </summary>
     Private Sub CalcDaysToComp()
-        ' The format-and-parse round trip drops the time so the result is a plain date; CDate
-        ' parses with the current culture, so this assumes a day-first date setting.
-        Dim myDate As Date = CDate(Format(Now, "dd/MM/yyyy"))
+        ' Today drops the time so the result is a plain date, whatever the culture's date order.
+        Dim myDate As Date = Today
         ' lblDaysToComp.Text must hold a whole number here, or CInt throws.
         Dim myExtras As Integer = CInt(CInt(lblDaysToComp.Text) / 5)
         myExtras = myExtras * 2
@@ -320,9 +321,9 @@ Partial Public Class frmCustServLog
         End If
 
         If rbJobDate.Checked = True Then
-            ' The To bound carries no time, so it compares as midnight at the start of that day.
+            ' The To bound is midnight at the start of the following day, so the whole To day is included.
             ' Dates go to SQL month-first, unlike the day-first display format.
-            ShowFilter("s3CUSTSERVICE.cDATETIME>='" & Format(dtpFilterFrom.Value, "MM/dd/yyyy") & "' AND s3CUSTSERVICE.cDATETIME<='" & Format(dtpFilterTo.Value, "MM/dd/yyyy") & "'", myCust, myComType, myReqType, myGivenTo, myStatus, "", myCustType)
+            ShowFilter("s3CUSTSERVICE.cDATETIME>='" & Format(dtpFilterFrom.Value, "MM/dd/yyyy") & "' AND s3CUSTSERVICE.cDATETIME<'" & Format(dtpFilterTo.Value.AddDays(1), "MM/dd/yyyy") & "'", myCust, myComType, myReqType, myGivenTo, myStatus, "", myCustType)
         Else
             ShowFilter("s3CUSTSERVICE.cESTJOBDATE>='" & Format(dtpFilterFrom.Value, "MM/dd/yyyy") & "' AND s3CUSTSERVICE.cESTJOBDATE<='" & Format(dtpFilterTo.Value, "MM/dd/yyyy") & "'", myCust, myComType, myReqType, myGivenTo, myStatus, "", myCustType)
         End If
@@ -381,9 +382,9 @@ Partial Public Class frmCustServLog
                 Dim iIndex As Integer = 0
 
                 ' LastUpddate holds the estimated job date and EstComplete the last update date.
-                ' Formatting then parsing drops the times so DateDiff counts whole calendar days.
-                LastUpddate = CDate(Format(FilterData.Fields("ESTJOBDATE").Value, "dd/MM/yyyy"))
-                EstComplete = CDate(Format(FilterData.Fields("LASTUPDATE").Value, "dd/MM/yyyy"))
+                ' Taking the Date part drops the times so DateDiff counts whole calendar days.
+                LastUpddate = CDate(FilterData.Fields("ESTJOBDATE").Value).Date
+                EstComplete = CDate(FilterData.Fields("LASTUPDATE").Value).Date
                 ' Equals last update minus estimate: positive means the job was last touched after
                 ' its estimate.
                 DaysOvrd = CInt(DateDiff(DateInterval.Day, LastUpddate, EstComplete))
@@ -391,6 +392,7 @@ Partial Public Class frmCustServLog
                 ' Completed jobs get image index 4 when finished on the estimate, 3 when early and
                 ' 5 when late. The three tests cover every integer, so i is always set.
                 If FilterData.Fields("JOBSTATUS").Value = "COMPLETED" Then
+                    DaysTillComp = 0
                     If DaysOvrd = 0 Then
                         i = 4
                     End If
