@@ -63,6 +63,7 @@ Partial Public Class frmCustServLog
             End If
             tcCustServLog.SelectedTab = tpJobDetails
         End If
+        myDR.Close()
         bNavigate = False
     End Sub
 #End Region
@@ -126,11 +127,11 @@ Partial Public Class frmCustServLog
         Dim iMaxDays As Integer
         rbEstDate.Checked = True
         iFMonth = Month(Today)
-        iFYear = Year(dtpFilterFrom.Value)
+        iFYear = Year(Today)
         iMaxDays = DateTime.DaysInMonth(iFYear, iFMonth)
-        dtFDate = iMaxDays.ToString + "/" + iFMonth.ToString + "/" + iFYear.ToString
+        dtFDate = New Date(iFYear, iFMonth, iMaxDays)
         dtpFilterTo.Value = dtFDate
-        dtFDate = "01" + "/" + iFMonth.ToString + "/" + iFYear.ToString
+        dtFDate = New Date(iFYear, iFMonth, 1)
         dtpFilterFrom.Value = dtFDate
     End Sub
 
@@ -206,7 +207,7 @@ Partial Public Class frmCustServLog
                 lJobID = GetID("SYSID", "s3CUSTSERVICE", "cJOBNO=" & txtFindJobNo.Text, myDad)
             End If
             If lJobID <> 0 Then
-                ShowFilter("s3CUSTSERVICE.cDATETIME>='" & Format(dtpFilterFrom.Value, "MM/dd/yyyy") & "' AND s3CUSTSERVICE.cDATETIME<='" & Format(dtpFilterTo.Value, "MM/dd/yyyy") & "'", "", "", "", "", "", " AND s3CUSTSERVICE.cJOBNO=" & txtFindJobNo.Text, "")
+                ShowFilter("s3CUSTSERVICE.cDATETIME>='" & Format(dtpFilterFrom.Value, "MM/dd/yyyy") & "' AND s3CUSTSERVICE.cDATETIME<'" & Format(dtpFilterTo.Value.AddDays(1), "MM/dd/yyyy") & "'", "", "", "", "", "", " AND s3CUSTSERVICE.cJOBNO=" & txtFindJobNo.Text, "")
             Else
                 cMsgBoxOK("Ok", "Job No " & txtFindJobNo.Text & " was not Found.", "Not Found", False, False)
             End If
@@ -281,6 +282,7 @@ Partial Public Class frmCustServLog
                 btnNextJob.Enabled = False
             End If
         Catch ex As Exception
+            cMsgBoxOK("Ok", "There was an Error Loading the Job. Please contact Support.", "Error", False, False)
         End Try
     End Sub
     Private Sub btnPreviousJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviousJob.Click
@@ -296,6 +298,7 @@ Partial Public Class frmCustServLog
                 btnPreviousJob.Enabled = False
             End If
         Catch ex As Exception
+            cMsgBoxOK("Ok", "There was an Error Loading the Job. Please contact Support.", "Error", False, False)
         End Try
     End Sub
     Private Sub btnReOpenJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReOpenJob.Click
@@ -379,6 +382,7 @@ Partial Public Class frmCustServLog
                 myDR.MoveNext()
             End While
         End If
+        myDR.Close()
 
     End Sub
 
@@ -404,6 +408,7 @@ Partial Public Class frmCustServLog
                 myDR.MoveNext()
             End While
         End If
+        myDR.Close()
 
     End Sub
 #End Region

@@ -71,9 +71,8 @@ Partial Public Class frmHelpdesk
         PopulateActions()                                       'Call routine to populate Actions
         myUserName = GetUsername()                              'Get username of logged in user
         lblLoggedBy.Text = UCase(myUserName)                    'Set Logged By to user logged in 
-        ' Going through the formatted string drops the time part, so the estimated completion date
-        ' starts as today at midnight.
-        dtpEstCompDate.Value = Strings.Format(Now, "dd/MM/yyyy")        'Set estimated comp date to todays date
+        ' Today has no time part, so the estimated completion date starts as today at midnight.
+        dtpEstCompDate.Value = Today                                    'Set estimated comp date to todays date
         cboxRequestFrom.Focus()
     End Sub
 
@@ -127,9 +126,8 @@ Partial Public Class frmHelpdesk
 
 
     ''' <summary>
-    ''' Sets the filter range to one whole month and shows jobs not completed. The month comes from
-    ''' today but the year from dtpFilterFrom. In March with 2023 in the picker, the range is
-    ''' 01/3/2023 to 31/3/2023.
+    ''' Sets the filter range to one whole month and shows jobs not completed. The month and the
+    ''' year come from today. In March 2023 the range is 01/3/2023 to 31/3/2023.
     ''' </summary>
     Private Sub DefaultListView()
         'This subroutine shows the listview headings and print job panel.
@@ -139,15 +137,15 @@ Partial Public Class frmHelpdesk
 
         Dim monthdays As Integer = 0
         Dim myMonth As Integer = Month(Today)
-        Dim myYear As Integer = Year(dtpFilterFrom.Value)
+        Dim myYear As Integer = Year(Today)
         Dim myFromDate As Date
         Dim myToDate As Date
 
         ' DaysInMonth allows for leap years: February 2024 gives 29.
         monthdays = DateTime.DaysInMonth(myYear, myMonth)
-        myToDate = (monthdays.ToString & "/" & myMonth.ToString & "/" & myYear.ToString)
+        myToDate = New Date(myYear, myMonth, monthdays)
         dtpFilterTo.Value = myToDate
-        myFromDate = "01" & "/" & myMonth.ToString & "/" & myYear.ToString
+        myFromDate = New Date(myYear, myMonth, 1)
         dtpFilterFrom.Value = myFromDate
         ' Filters are cleared before the status is set, so NOT COMPLETED is not wiped by the
         ' clear.
