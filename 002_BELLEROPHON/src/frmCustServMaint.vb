@@ -103,6 +103,7 @@ Public Class frmCustServMaint
             End If
             myRst.Close()
         Catch ex As Exception
+            If myRst IsNot Nothing AndAlso myRst.State = ADODB.ObjectStateEnum.adStateOpen Then myRst.Close()
             cMsgBoxOK("Ok", "There was an Error Retrieving the Request Types.", "Error")
         End Try
     End Sub
