@@ -109,8 +109,8 @@ Public Class frmCustServManage
     End Sub
 
     Sub GetUsername()
+        Dim rsTemp As New ADODB.Recordset
         Try
-            Dim rsTemp As New ADODB.Recordset
             Dim mySQL As String = "SELECT FORENAME,SURNAME from s3STAFF WHERE USERID=" & Str(myDad.UserId)
             rsTemp.Open(mySQL, myDad.myConnection)
             myForename = rsTemp.Fields("FORENAME").Value
@@ -118,6 +118,8 @@ Public Class frmCustServManage
         Catch ex As Exception
             cMsgBox("Ok", "Cancel", "User Name Not Found", "Error")
             Exit Sub
+        Finally
+            If rsTemp.State = ObjectStateEnum.adStateOpen Then rsTemp.Close()
         End Try
     End Sub
 
@@ -427,10 +429,10 @@ Public Class frmCustServManage
 
             myStartDay = 1
             myEndDay = Date.DaysInMonth(myStartYear, myStartMonth)
-            myStartDateString = CDate(myStartDay.ToString & "/" & myStartMonth.ToString & "/" & myStartYear.ToString)
-            myEndDateString = CDate(myEndDay.ToString & "/" & myStartMonth.ToString & "/" & myStartYear.ToString)
-            myStartDate = CDate(Format(myStartDateString, "dd/MM/yyyy"))
-            myEndDate = CDate(Format(myEndDateString, "dd/MM/yyyy"))
+            myStartDateString = New Date(myStartYear, myStartMonth, myStartDay)
+            myEndDateString = New Date(myStartYear, myStartMonth, myEndDay)
+            myStartDate = myStartDateString.Date
+            myEndDate = myEndDateString.Date
             ' Each assignment that changes a picker fires its ValueChanged handler, which reruns
             ' CalcSummary, so one button press can rebuild the list twice.
             dtpFrom.Value = myStartDate
