@@ -180,9 +180,9 @@ Public Class frmCustServManagement
 
             rsTemp.ActiveConnection = myDad.myConnection
             rsTemp.Open(strSQL, , ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
-            ' MoveFirst on an empty recordset throws, so no flagged statuses also lands in the
-            ' Catch and leaves a single space.
-            rsTemp.MoveFirst()
+            ' MoveFirst on an empty recordset throws, so it is skipped when no statuses are
+            ' flagged and the string is left as a single space.
+            If Not rsTemp.EOF Then rsTemp.MoveFirst()
 
             While rsTemp.EOF = False
                 DoNotIncludeSQLStr = DoNotIncludeSQLStr & " AND iSTATUS <> '" & rsTemp("SYSHELPDESKSTATUS").Value.ToString & "' "
@@ -375,7 +375,7 @@ Public Class frmCustServManagement
             myNewLate = tabOpenCount.ExecuteScalar
 
             myTotalString = "SELECT COUNT(SYSHELPDESKJOBS) FROM AGHELPDESKJOBS WHERE IASSIGNEDTO =" & iStaffID & notCompString
-            myTotalString = myTotalString & " AND DESTCOMPDATE < '" & Format(myNewDateTo, cnstDTBINFORMAT) & "'"
+            myTotalString = myTotalString & " AND DESTCOMPDATE < '" & Format(myNewDateTo, cnstDTBINFORMAT) & "' AND IDEPTID = " & myDeptID
             tabOpenCount.CommandText = myTotalString
             myOpenLate = tabOpenCount.ExecuteScalar
 
@@ -483,6 +483,7 @@ Public Class frmCustServManagement
             While myReader.Read
                 myUsers = myUsers & myReader("iSTAFFSYSID") & ","
             End While
+            myReader.Close()
         Else
             ' Handles stored on the parent form take priority, so a selection survives
             ' RefreshDates. The live grid selection is used only when none are stored.
@@ -547,7 +548,7 @@ Public Class frmCustServManagement
         End If
 
         Dim myNewDateTo2 As Date = myDateTo
-        Dim myNewDateFrom2 As Date = myDateFrom
+        Dim myNewDateFrom2 As Date = New Date(myDateFrom.Year, myDateFrom.Month, 1)
 
         Dim myDaysInMonth As Integer = DateTime.DaysInMonth(myNewDateTo2.Year, myNewDateTo2.Month)
         If cnstDTBOUTFORMAT = "dd/MM/yyyy" Then
@@ -567,8 +568,7 @@ Public Class frmCustServManagement
 
         For i = 0 To myTotalMonths
             If i > 0 Then
-                ' myNewDateFrom2 keeps the day of myDateFrom. AddMonths clamps it to the target
-                ' month's length, so day 31 becomes 30 in a 30-day month and stays 30 afterwards.
+                ' myNewDateFrom2 starts on day 1, so AddMonths keeps it on day 1.
                 myNewDateFrom2 = myNewDateFrom2.AddMonths(1)
                 If cnstDTBOUTFORMAT = "dd/MM/yyyy" Then
                     myNewDateTo = DateTime.DaysInMonth(myNewDateFrom2.Year, myNewDateFrom2.Month) & "/" & myNewDateFrom2.Month & "/" & myNewDateFrom2.Year
