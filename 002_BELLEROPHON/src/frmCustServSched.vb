@@ -315,15 +315,15 @@ Public Class frmCustServSched
 
                         iDayDif = 0
 
-                        ' Formatting and parsing back drops the time of day. CDate reads the text
-                        ' in the current culture's date order.
-                        thisDate = CDate(Format(myRecordset.Fields("cESTJOBDATE").Value, "dd/MM/yyyy"))
+                        ' Taking the Date part drops the time of day, whatever the culture's date
+                        ' order.
+                        thisDate = CDate(myRecordset.Fields("cESTJOBDATE").Value).Date
 
                         Dim iDayDiff, iDayDifNow As Integer
 
                         Dim myLastUpdDate As Date
 
-                        myLastUpdDate = CDate(Format(myRecordset.Fields("cLASTUPDDATE").Value, "dd/MM/yyyy"))
+                        myLastUpdDate = CDate(myRecordset.Fields("cLASTUPDDATE").Value).Date
 
                         'compare last update to current date and get day difference
 
@@ -358,8 +358,8 @@ Public Class frmCustServSched
 
                         iDayDif = 0
 
-                        thisDate = CDate(Format(myRecordset.Fields("cESTJOBDATE").Value, "dd/MM/yyyy"))
-                        myLastUpdDate = CDate(Format(myRecordset.Fields("cLASTUPDDATE").Value, "dd/MM/yyyy"))
+                        thisDate = CDate(myRecordset.Fields("cESTJOBDATE").Value).Date
+                        myLastUpdDate = CDate(myRecordset.Fields("cLASTUPDDATE").Value).Date
 
                         ' For completed jobs the colour compares the last update day with the
                         ' estimated day: later gives \cf2, the same day \cf4 and earlier \cf3. No
@@ -531,13 +531,13 @@ Public Class frmCustServSched
 
         dateRef = CustServSched.dStartDate.AddDays(iBox - 1)
 
-        Dim thisdate As Date = CDate(Format(dateRef, "dd/MM/yyyy"))
+        Dim thisdate As Date = dateRef.Date
 
         ' myOldDate holds the day last listed, so a second click on the same day is ignored. The
         ' filter handlers reset it so that the next click always reloads.
         If thisdate = myOldDate Then Exit Sub
 
-        myOldDate = CDate(Format(dateRef, "dd/MM/yyyy"))
+        myOldDate = dateRef.Date
         Dim myRecordset As Recordset
         Dim strSQL As String
         Dim lRecordCount As Long
@@ -600,13 +600,15 @@ Public Class frmCustServSched
             Dim thisitem As New ListViewItem(Str(myRecordset.Fields("cJOBNO").Value), 0)
 
             thisitem.SubItems.Add(s3GBCode.FixNull(myRecordset.Fields("NAME").Value))
-            thisitem.SubItems.Add(myRecordset.Fields("cREQDESC").Value)
+            thisitem.SubItems.Add(s3GBCode.FixNull(myRecordset.Fields("cREQDESC").Value))
 
-            thisitem.SubItems.Add(myRecordset.Fields("cPRIORITY").Value)
+            thisitem.SubItems.Add(s3GBCode.FixNull(myRecordset.Fields("cPRIORITY").Value))
             lviewJobs.Items.AddRange(New ListViewItem() {thisitem})
             myRecordset.MoveNext()
 
         Next
+
+        myRecordset.Close()
 
 
     End Sub

@@ -228,10 +228,10 @@ Public Class frmITSched
                 For j = 1 To lCount
                     If cboxStatus.Text <> "COMPLETED" Then
                         iDiffToday = 0
-                        ' The round trip through dd/MM/yyyy drops the time, so DateDiff counts
-                        ' whole calendar days.
-                        dbJob = Format(rs.Fields("hESTJOBTIME").Value, "dd/MM/yyyy")
-                        dLastUpdate = Format(rs.Fields("hLASTDATE").Value, "dd/MM/yyyy")
+                        ' Taking the Date part drops the time, so DateDiff counts whole calendar
+                        ' days.
+                        dbJob = CDate(rs.Fields("hESTJOBTIME").Value).Date
+                        dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
                         iDiff = DateDiff(DateInterval.Day, dbJob, dLastUpdate)
                         ' Positive means the estimated date is past. From 0 to -3 it falls today
                         ' or within three days. -4 or less means it is further ahead.
@@ -253,8 +253,8 @@ Public Class frmITSched
                         End If
                     Else
                         iDiffToday = 0
-                        dbJob = Format(rs.Fields("hESTJOBTIME").Value, "dd/MM/yyyy")
-                        dLastUpdate = Format(rs.Fields("hLASTDATE").Value, "dd/MM/yyyy")
+                        dbJob = CDate(rs.Fields("hESTJOBTIME").Value).Date
+                        dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
                         ' Days from the estimated date to the last update. Positive means the job
                         ' was last updated after its estimated date, zero the same day, negative
                         ' before it.
@@ -419,11 +419,11 @@ Public Class frmITSched
             Dim dDate As Date = ITSched.dStartDate
             dDate = dDate.AddDays(iBox - 1)
             Dim dNew As Date
-            ' Formatting to dd/MM/yyyy and parsing back drops the time, so the check against
-            ' myOldDate is by calendar day. The parse uses the current culture.
-            dNew = Format(CType(dDate, Date), "dd/MM/yyyy")
+            ' Taking the Date part drops the time, so the check against myOldDate is by
+            ' calendar day.
+            dNew = dDate.Date
             If dNew <> myOldDate Then
-                myOldDate = Format(CType(dDate, Date), "dd/MM/yyyy")
+                myOldDate = dDate.Date
                 Dim rs As New ADODB.Recordset
                 Dim sSQL As String, sWhere As String = ""
                 Dim i As Integer
@@ -465,11 +465,12 @@ Public Class frmITSched
                     ' carries one. JumpToJob passes that text on as JumpJobNo.
                     Dim lItem As New ListViewItem(Str(rs.Fields("SYSID").Value), 0)
                     lItem.SubItems.Add(UCase(rs.Fields("rfFORENAME").Value) + " " + UCase(rs.Fields("rfSURNAME").Value))
-                    lItem.SubItems.Add(rs.Fields("hSYSTEM").Value)
-                    lItem.SubItems.Add(rs.Fields("hPRIORITY").Value)
+                    lItem.SubItems.Add(FixNull(rs.Fields("hSYSTEM").Value))
+                    lItem.SubItems.Add(FixNull(rs.Fields("hPRIORITY").Value))
                     lviewJobs.Items.AddRange(New ListViewItem() {lItem})
                     rs.MoveNext()
                 Next
+                rs.Close()
             End If
         Catch ex As Exception
             cMsgBox("Ok", "Cancel", "Error Showing Jobs for the Day in ListView.", "Error")
