@@ -225,16 +225,16 @@ Public Class frmCustTypes
 #Region "Private Sub GetCustDetails"
 
     Private Sub GetCustDetails(ByVal myID As String)
+        Dim myREC As New ADODB.Recordset
         Try
             Dim mySQL As String
-            Dim myREC As New ADODB.Recordset
             mySQL = ""
             mySQL = "SELECT * FROM s3CUSTOMERTYPES WHERE SYSID=" & myID
             myREC.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic)
             If myREC.RecordCount > 0 Then
                 txtCustName.Text = myREC.Fields("DESCRIPTION").Value
                 txtCustCode.Text = myREC.Fields("CODE").Value
-                seCustDisc.Value = myREC.Fields("DISCOUNT").Value
+                seCustDisc.Value = FixNullDbl(myREC.Fields("DISCOUNT").Value)
                 ' The combo shows the division name found by DIVISIONID. Saving maps that name
                 ' back to CODE and SYSID.
                 cboxCustDivision.Text = GetText("DIVISION", "s3STAFFDIVISIONS", "SYSID=" & myREC.Fields("DIVISIONID").Value.ToString, myDad)
@@ -268,6 +268,7 @@ Public Class frmCustTypes
             End If
             myREC.Close()
         Catch ex As Exception
+            If myREC.State = ADODB.ObjectStateEnum.adStateOpen Then myREC.Close()
             cMsgBoxOK("Ok", "Error Getting Customer Type Details.", "Error")
         End Try
     End Sub
