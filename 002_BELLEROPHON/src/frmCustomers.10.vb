@@ -153,6 +153,8 @@ Partial Public Class frmCustomers
         Catch oerr As Exception
             ' Any failure, including a failed lookup, ends the fill with only the rows added so
             ' far shown.
+            If (rsTypeCodes.State And ObjectStateEnum.adStateOpen) <> 0 Then rsTypeCodes.Close()
+            If (rsDisc.State And ObjectStateEnum.adStateOpen) <> 0 Then rsDisc.Close()
             cMsgBoxOK("Ok", "Error Retrieving the Customer Discounts.", "Error", False, False)
         End Try
 
@@ -182,7 +184,7 @@ Partial Public Class frmCustomers
                 sEnd = ""
                 ' Column 17 is the discount SYSID. This throws if no discount row is selected.
                 sDiscSysid = lviewDiscounts.SelectedItems(0).SubItems(17).Text
-                UpdateData("s3CUSTOMERDISCOUNTS", "cDISCOUNT", dDisc.ToString, "SYSID=" & sDiscSysid)
+                UpdateData("s3CUSTOMERDISCOUNTS", "cDISCOUNT", dDisc.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & sDiscSysid)
 
                 If chkboxTimeLimit.Checked = True Then
                     ' The format puts the month first, then the day, as a quoted literal. The time
@@ -282,7 +284,7 @@ Partial Public Class frmCustomers
         Dim myParent As frmBellerophon = myDad
         Dim sSQLString As String
         Dim lDiscID As Long
-        Dim lNewSeed As Long
+        Dim trn As OleDbTransaction = Nothing
 
         If cMsgBox("Yes", "No", "Are you sure you want to Save the Discount Changes?", "Confirm Discount Save", False, False) = 1 Then
 
@@ -291,24 +293,25 @@ Partial Public Class frmCustomers
                 'First, Delete all the Current Customer Discounts
                 sSQLString = "DELETE FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID='" & Replace(lblSYSID.Text, "'", "''") & "'"
 
+                trn = myParent.myOleConnection.BeginTransaction()
                 InsCmd.CommandText = sSQLString
                 InsCmd.Connection = myParent.myOleConnection
+                InsCmd.Transaction = trn
                 InsCmd.ExecuteScalar()
 
                 For i = 0 To (lviewDiscounts.Items.Count - 1)
-                    ' Every row gets a fresh SYSID from GetNewSeed, not the one held in column 17.
-                    lNewSeed = GetNewSeed(myDad)
-                    lDiscID = lNewSeed.ToString
+                    ' Every row keeps the SYSID held in column 17, so its exclusions stay linked.
+                    lDiscID = lviewDiscounts.Items(i).SubItems(17).Text
 
                     With lviewDiscounts
-                        ' Both date columns are listed only when column 1 holds YES. The start and
-                        ' end placeholders are added separately, from whether columns 2 and 3 are
-                        ' non-empty, so each listed date column needs its own placeholder.
+                        ' Both date columns are always listed. The start and end placeholders are
+                        ' always added, bound to NULL when columns 2 or 3 are empty, so each listed
+                        ' date column has its own placeholder.
                         If .Items(i).SubItems(1).Text = "YES" Then
                             sSQLString = "INSERT INTO s3CUSTOMERDISCOUNTS (SYSID,cCUSTID,cDISCOUNT,cDISCOUNTSTARTDATE,cDISCOUNTENDDATE,"
                             sSQLString = sSQLString & "cORDTYPE,cPRODTYPE,cRANGETYPE,cADDEDBY,cADATETIME,cLUPDBY,cLDATETIME)"
                         Else
-                            sSQLString = "INSERT INTO s3CUSTOMERDISCOUNTS (SYSID,cCUSTID,cDISCOUNT,"
+                            sSQLString = "INSERT INTO s3CUSTOMERDISCOUNTS (SYSID,cCUSTID,cDISCOUNT,cDISCOUNTSTARTDATE,cDISCOUNTENDDATE,"
                             sSQLString = sSQLString & "cORDTYPE,cPRODTYPE,cRANGETYPE,cADDEDBY,cADATETIME,cLUPDBY,cLDATETIME)"
                         End If
 
@@ -320,7 +323,7 @@ Partial Public Class frmCustomers
                         sSQLString = sSQLString & lDiscID.ToString & ",?,"
                         InsCmd.Parameters.AddWithValue("@cCUSTID", lblSYSID.Text)
                         sSQLString = sSQLString & "?,"
-                        InsCmd.Parameters.AddWithValue("@cDISCOUNT", .Items(i).SubItems(0).Text)
+                        InsCmd.Parameters.AddWithValue("@cDISCOUNT", CDbl(.Items(i).SubItems(0).Text))
 
                         'Start Date
                         If .Items(i).SubItems(2).Text <> "" Then
@@ -328,6 +331,8 @@ Partial Public Class frmCustomers
                             sSQLString = sSQLString & "?,"
                             InsCmd.Parameters.AddWithValue("@cDISCOUNTSTARTDATE", Format(dtEnter, "MM/dd/yyyy"))
                         Else
+                            sSQLString = sSQLString & "?,"
+                            InsCmd.Parameters.AddWithValue("@cDISCOUNTSTARTDATE", DBNull.Value)
                         End If
 
                         'End Date
@@ -335,6 +340,9 @@ Partial Public Class frmCustomers
                             dtEnd = .Items(i).SubItems(3).Text
                             sSQLString = sSQLString & "?,"
                             InsCmd.Parameters.AddWithValue("@cDISCOUNTENDDATE", Format(dtEnd, "MM/dd/yyyy"))
+                        Else
+                            sSQLString = sSQLString & "?,"
+                            InsCmd.Parameters.AddWithValue("@cDISCOUNTENDDATE", DBNull.Value)
                         End If
 
                         'Order Type
@@ -382,6 +390,8 @@ Partial Public Class frmCustomers
 
                     End With 'lviewDiscounts
                 Next
+                trn.Commit()
+                trn = Nothing
                 cMsgBoxOK("Ok", "The Discounts for this Customer have been Saved.", "Save Complete", False, False)
                 'check for any discounts to be copied to other addresses
                 If lviewDiscounts.Items.Count > 0 Then
@@ -393,6 +403,7 @@ Partial Public Class frmCustomers
                 End If
 
             Catch oerr As Exception
+                If trn IsNot Nothing Then trn.Rollback()
                 cMsgBoxOK("Ok", "Error Saving the Customer Discounts.", "Error", False, False)
                 pCopyDiscs.Visible = False
             End Try
