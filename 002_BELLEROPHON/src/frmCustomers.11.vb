@@ -32,25 +32,25 @@ Partial Public Class frmCustomers
 
             rsGet.Open(strg, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
-            txtAdd1.Text = rsGet.Fields.Item("cADD1").Value
-            txtAdd2.Text = rsGet.Fields.Item("cADD2").Value
-            txtAdd3.Text = rsGet.Fields.Item("cADD3").Value
-            txtAdd4.Text = rsGet.Fields.Item("cADD4").Value
-            txtAdd5.Text = rsGet.Fields.Item("cADD5").Value
-            txtPostCode.Text = rsGet.Fields.Item("cPOST").Value
-            txtTelno.Text = rsGet.Fields.Item("cTEL").Value
-            txtFaxno.Text = rsGet.Fields.Item("cFAX").Value
-            txtMobile.Text = rsGet.Fields.Item("cMOBILE").Value
-            txtEmail.Text = rsGet.Fields.Item("cEMAIL").Value
-            txtWeb.Text = rsGet.Fields.Item("cWEB").Value
+            txtAdd1.Text = s3GBCode.FixNull(rsGet.Fields.Item("cADD1").Value)
+            txtAdd2.Text = s3GBCode.FixNull(rsGet.Fields.Item("cADD2").Value)
+            txtAdd3.Text = s3GBCode.FixNull(rsGet.Fields.Item("cADD3").Value)
+            txtAdd4.Text = s3GBCode.FixNull(rsGet.Fields.Item("cADD4").Value)
+            txtAdd5.Text = s3GBCode.FixNull(rsGet.Fields.Item("cADD5").Value)
+            txtPostCode.Text = s3GBCode.FixNull(rsGet.Fields.Item("cPOST").Value)
+            txtTelno.Text = s3GBCode.FixNull(rsGet.Fields.Item("cTEL").Value)
+            txtFaxno.Text = s3GBCode.FixNull(rsGet.Fields.Item("cFAX").Value)
+            txtMobile.Text = s3GBCode.FixNull(rsGet.Fields.Item("cMOBILE").Value)
+            txtEmail.Text = s3GBCode.FixNull(rsGet.Fields.Item("cEMAIL").Value)
+            txtWeb.Text = s3GBCode.FixNull(rsGet.Fields.Item("cWEB").Value)
 
-            cboxTitle.Text = rsGet.Fields.Item("cTITLE").Value
-            txtContactF.Text = rsGet.Fields.Item("cFORENAME").Value
-            txtContactS.Text = rsGet.Fields.Item("cSURNAME").Value
+            cboxTitle.Text = s3GBCode.FixNull(rsGet.Fields.Item("cTITLE").Value)
+            txtContactF.Text = s3GBCode.FixNull(rsGet.Fields.Item("cFORENAME").Value)
+            txtContactS.Text = s3GBCode.FixNull(rsGet.Fields.Item("cSURNAME").Value)
 
-            cboxInvoice.Text = rsGet.Fields.Item("cINVOICE").Value
-            cboxDelivery.Text = rsGet.Fields.Item("cDEL").Value
-            cboxHeadOffice.Text = rsGet.Fields.Item("cHQ").Value
+            cboxInvoice.Text = s3GBCode.FixNull(rsGet.Fields.Item("cINVOICE").Value)
+            cboxDelivery.Text = s3GBCode.FixNull(rsGet.Fields.Item("cDEL").Value)
+            cboxHeadOffice.Text = s3GBCode.FixNull(rsGet.Fields.Item("cHQ").Value)
             ' lblADDSYSID keeps the SYSID of the address on screen. Adding an address overwrites
             ' it with the new one.
             lblADDSYSID.Text = rsGet.Fields.Item("cADDSYSID").Value
@@ -59,6 +59,7 @@ Partial Public Class frmCustomers
 
         Catch ex As Exception
 
+            If (rsGet.State And ObjectStateEnum.adStateOpen) <> 0 Then rsGet.Close()
             cMsgBoxOK("Ok", "Error Retrieving the Other Customer Address.", "Error", False, False)
 
         End Try
