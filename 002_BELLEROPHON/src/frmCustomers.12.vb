@@ -112,7 +112,7 @@ Partial Public Class frmCustomers
 
                             myInsString &= " VALUES (" & myCount.ToString & ","
                             myInsString &= myCustSysId.ToString & ","
-                            myInsString &= rs.Fields("cDISCOUNT").Value.ToString & ",'"
+                            myInsString &= Convert.ToString(rs.Fields("cDISCOUNT").Value, System.Globalization.CultureInfo.InvariantCulture) & ",'"
                             If myIsCreditLimit = False Then
                                 myDateS = CDate(rs.Fields("cDISCOUNTSTARTDATE").Value)
                                 myDateE = CDate(rs.Fields("cDISCOUNTENDDATE").Value)
@@ -171,7 +171,7 @@ Partial Public Class frmCustomers
             Else
                 s3GBCode.cMsgBoxOK("Ok", "There are no Discounts Saved for this Customer to Add/Replace From.", "Error", False, False)
             End If
-            If myCopyDiscMode <> "ONE" Then
+            If myCopyDiscMode <> "ONE" AndAlso rs1.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rs1.Close()
             End If
             rs.Close()
