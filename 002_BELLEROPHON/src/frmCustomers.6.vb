@@ -38,9 +38,6 @@ Partial Public Class frmCustomers
     'Start Form
     Public Sub FormStart()
 
-        'Load first record
-        GetFirstRec()
-
         'Populate Combos
         PopCredCodes(cboxCredCode)
         ' Besides filling the combo, this also rebuilds arrSTATUS.
@@ -51,6 +48,9 @@ Partial Public Class frmCustomers
         PopCountryCodes(cboxCountryCode)
         PopTitles(cboxTitle)
         PopProdType(cboxProdType)
+
+        'Load first record
+        GetFirstRec()
 
     End Sub
 
@@ -159,23 +159,23 @@ Partial Public Class frmCustomers
                 cboxSourceDetail.Text = s3GBCode.FixNull(myRedSet.Fields("SOURCED").Value.ToString)
 
                 'Address
-                txtAdd1.Text = myRedSet.Fields("cADD1").Value
-                txtAdd2.Text = myRedSet.Fields("cADD2").Value
-                txtAdd3.Text = myRedSet.Fields("cADD3").Value
-                txtAdd4.Text = myRedSet.Fields("cADD4").Value
-                txtAdd5.Text = myRedSet.Fields("cADD5").Value
-                txtPostCode.Text = myRedSet.Fields("cPOST").Value
-                txtTelno.Text = myRedSet.Fields("cTEL").Value
-                txtFaxno.Text = myRedSet.Fields("cFAX").Value
-                txtMobile.Text = myRedSet.Fields("cMOBILE").Value
-                txtEmail.Text = myRedSet.Fields("cEMAIL").Value
-                txtWeb.Text = myRedSet.Fields("cWEB").Value
-                cboxTitle.Text = myRedSet.Fields("cTITLE").Value
-                txtContactF.Text = myRedSet.Fields("cFORENAME").Value
-                txtContactS.Text = myRedSet.Fields("cSURNAME").Value
-                cboxInvoice.Text = myRedSet.Fields("cINVOICE").Value
-                cboxDelivery.Text = myRedSet.Fields("cDEL").Value
-                cboxHeadOffice.Text = myRedSet.Fields("cHQ").Value
+                txtAdd1.Text = s3GBCode.FixNull(myRedSet.Fields("cADD1").Value)
+                txtAdd2.Text = s3GBCode.FixNull(myRedSet.Fields("cADD2").Value)
+                txtAdd3.Text = s3GBCode.FixNull(myRedSet.Fields("cADD3").Value)
+                txtAdd4.Text = s3GBCode.FixNull(myRedSet.Fields("cADD4").Value)
+                txtAdd5.Text = s3GBCode.FixNull(myRedSet.Fields("cADD5").Value)
+                txtPostCode.Text = s3GBCode.FixNull(myRedSet.Fields("cPOST").Value)
+                txtTelno.Text = s3GBCode.FixNull(myRedSet.Fields("cTEL").Value)
+                txtFaxno.Text = s3GBCode.FixNull(myRedSet.Fields("cFAX").Value)
+                txtMobile.Text = s3GBCode.FixNull(myRedSet.Fields("cMOBILE").Value)
+                txtEmail.Text = s3GBCode.FixNull(myRedSet.Fields("cEMAIL").Value)
+                txtWeb.Text = s3GBCode.FixNull(myRedSet.Fields("cWEB").Value)
+                cboxTitle.Text = s3GBCode.FixNull(myRedSet.Fields("cTITLE").Value)
+                txtContactF.Text = s3GBCode.FixNull(myRedSet.Fields("cFORENAME").Value)
+                txtContactS.Text = s3GBCode.FixNull(myRedSet.Fields("cSURNAME").Value)
+                cboxInvoice.Text = s3GBCode.FixNull(myRedSet.Fields("cINVOICE").Value)
+                cboxDelivery.Text = s3GBCode.FixNull(myRedSet.Fields("cDEL").Value)
+                cboxHeadOffice.Text = s3GBCode.FixNull(myRedSet.Fields("cHQ").Value)
 
                 'Audit/Date
                 lblAddedBy.Text = myRedSet.Fields("FORENAMEADD").Value + " " + myRedSet.Fields("SURNAMEADD").Value
@@ -187,7 +187,7 @@ Partial Public Class frmCustomers
                 lblTime2.Text = Format(myRedSet.Fields("cLDATETIME").Value, "HH:mm")
 
                 'Addresses...
-                lblADDSYSID.Text = myRedSet.Fields("cADDSYSID").Value
+                lblADDSYSID.Text = s3GBCode.FixNull(myRedSet.Fields("cADDSYSID").Value)
 
                 'EXCLUDE FROM MAILINGS
                 chkExcludeMail.Checked = s3GBCode.FixNullBool(myRedSet.Fields("EXCLUDEMAIL").Value)
@@ -207,13 +207,14 @@ Partial Public Class frmCustomers
                     pMoreCusts.Visible = False
                 End If
             End If
-            'Close	
-            myRedSet.Close()
         Catch ex As Exception
             ' Any failure while reading, such as a field value that cannot be converted to text,
             ' lands here. Controls set before the failure show the new customer, and the rest keep
             ' the previous one's values.
             s3GBCode.cMsgBoxOK("Ok", "Error Retrieving Customer Details.", "Error", False, False)
+        Finally
+            'Close
+            If myRedSet.State <> ADODB.ObjectStateEnum.adStateClosed Then myRedSet.Close()
         End Try
 
     End Sub
@@ -243,6 +244,7 @@ Partial Public Class frmCustomers
             For x = 1 To myRedSet.RecordCount
 
                 'Get Function
+                myFunction = ""
                 If myRedSet.Fields("INVOICE").Value = "Y" Then myFunction = "INVOICE"
                 If myRedSet.Fields("DELIVERY").Value = "Y" Then myFunction = "DELIVERY"
                 If myRedSet.Fields("HEADOFFICE").Value = "Y" Then myFunction = "HEAD OFFICE"
@@ -261,6 +263,7 @@ Partial Public Class frmCustomers
                 myRedSet.MoveNext()
             Next
         End If
+        myRedSet.Close()
 
     End Sub
 
