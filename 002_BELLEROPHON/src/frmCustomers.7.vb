@@ -15,8 +15,6 @@ Partial Public Class frmCustomers
 
         myCUSTTYPEREC.Open(myQuery, myDad.myConnection, CursorTypeEnum.adOpenDynamic)
 
-        If myComboBox.Name = "cboxCustTypeDisc" Then myComboBox.Items.Add("ALL CUSTOMER TYPES")
-
         If myCUSTTYPEREC.RecordCount > 0 Then
             myCUSTTYPEREC.MoveFirst()
             myComboBox.Items.Clear()
@@ -31,6 +29,8 @@ Partial Public Class frmCustomers
 
                 myCUSTTYPEREC.MoveNext()
             Next
+            ' Added last, so each type keeps the index of its arrCUSTTYPE entry.
+            If myComboBox.Name = "cboxCustTypeDisc" Then myComboBox.Items.Add("ALL CUSTOMER TYPES")
         End If
 
         myCUSTTYPEREC.Close()
@@ -365,11 +365,11 @@ Partial Public Class frmCustomers
                     lblCUSTNO.Text = myCustNo.ToString
 
                     myCurrentRecNo = lblSYSID.Text
+
+                    btnCancel.PerformClick()
                 Catch ex As Exception
                     cMsgBoxOK("Ok", "Error Saving New Customer Details.", "Error", False, False)
                 End Try
-
-                btnCancel.PerformClick()
 
             End If
         End If
