@@ -246,6 +246,7 @@ Partial Public Class frmCustomers
                     cmd.ExecuteScalar()
                 Catch ex As Exception
                     s3GBCode.cMsgBoxOK("Ok", "Error Deleting Customer Details.", "Error")
+                    Exit Sub
                 End Try
 
                 Try
@@ -486,7 +487,7 @@ Partial Public Class frmCustomers
 
                 strFldVals = strFldVals & strNewDiscSysId & ","
                 strFldVals = strFldVals & Me.lblSYSID.Text & ","
-                strFldVals = strFldVals & dDisc.ToString & ","
+                strFldVals = strFldVals & dDisc.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
                 If Me.chkboxTimeLimit.Checked = True Then
                     strFldVals = strFldVals & "'" & Format(Me.dtpStartDate.Value, "MM/dd/yyyy") & "',"
