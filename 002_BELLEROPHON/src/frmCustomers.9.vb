@@ -149,6 +149,9 @@ Partial Public Class frmCustomers
             ' Val turns the SYSID text into a number, so only a numeric value reaches the filter.
             ' Text that is not numeric becomes 0.
             myReader2 = GetData("s3CUSTOMERDISCOUNTSEXCLUSIONS", "*", "cDISCSYSID=" & Val(lviewDiscounts.SelectedItems(0).SubItems(17).Text))
+            For intResult = 0 To (lviewProdTypes.Items.Count - 1)
+                lviewProdTypes.Items(intResult).Checked = False
+            Next
             If myReader2.RecordCount > 0 Then
                 myReader2.MoveFirst()
                 chkboxExclude.Checked = True
@@ -175,24 +178,30 @@ Partial Public Class frmCustomers
             ' A keyset cursor is used so RecordCount returns the real row count. A forward-only
             ' cursor would report -1.
             rsUsers.Open(SQLstring, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
-            If rsUsers.RecordCount > 0 Then
-                txtDiscAddedBy.Text = rsUsers.Fields("FORENAME").Value + " " + rsUsers.Fields("SURNAME").Value
-            Else
-                txtDiscAddedBy.Text = ""
-            End If
-            ' The recordset is closed here because the same object is opened again for the
-            ' Modified By lookup.
-            rsUsers.Close()
+            Try
+                If rsUsers.RecordCount > 0 Then
+                    txtDiscAddedBy.Text = rsUsers.Fields("FORENAME").Value + " " + rsUsers.Fields("SURNAME").Value
+                Else
+                    txtDiscAddedBy.Text = ""
+                End If
+            Finally
+                ' The recordset is closed here because the same object is opened again for the
+                ' Modified By lookup.
+                rsUsers.Close()
+            End Try
 
             'MOD BY
             SQLstring = "SELECT FORENAME,SURNAME FROM s3STAFF WHERE USERid='" & Replace(lviewDiscounts.SelectedItems(0).SubItems(14).Text, "'", "''") & "'"
             rsUsers.Open(SQLstring, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
-            If rsUsers.RecordCount > 0 Then
-                txtDiscModBy.Text = rsUsers.Fields("FORENAME").Value + " " + rsUsers.Fields("SURNAME").Value
-            Else
-                txtDiscModBy.Text = ""
-            End If
-            rsUsers.Close()
+            Try
+                If rsUsers.RecordCount > 0 Then
+                    txtDiscModBy.Text = rsUsers.Fields("FORENAME").Value + " " + rsUsers.Fields("SURNAME").Value
+                Else
+                    txtDiscModBy.Text = ""
+                End If
+            Finally
+                rsUsers.Close()
+            End Try
 
             myDate1 = CType(lviewDiscounts.SelectedItems(0).SubItems(15).Text, Date)
             ' The date is shown day first on a 24-hour clock.
@@ -238,10 +247,10 @@ Partial Public Class frmCustomers
         If rsExclusions.RecordCount > 0 Then
             rsExclusions.MoveFirst()
             Do While Not rsExclusions.EOF
-                TypeCode = rsExclusions.Fields("sTYPECODE").Value
+                TypeCode = Convert.ToString(rsExclusions.Fields("sTYPECODE").Value)
                 myListViewItem = New Windows.Forms.ListViewItem(TypeCode)
 
-                myListViewItem.SubItems.Add(rsExclusions.Fields("sTYPEDESC").Value)
+                myListViewItem.SubItems.Add(Convert.ToString(rsExclusions.Fields("sTYPEDESC").Value))
                 myListViewItem.SubItems.Add(rsExclusions.Fields("ID").Value)
                 lviewExclusions.Items.AddRange(New Windows.Forms.ListViewItem() {myListViewItem})
                 rsExclusions.MoveNext()
@@ -298,7 +307,7 @@ Partial Public Class frmCustomers
                 If tmpRS.RecordCount > 0 Then
                     ' Only the exact description "End User" blocks discounts. Every other customer
                     ' type, including a missing type, enables the panel.
-                    If tmpRS.Fields("CUSTDESC").Value = "End User" Then
+                    If Convert.ToString(tmpRS.Fields("CUSTDESC").Value) = "End User" Then
                         pDisc.Enabled = False
                     Else
                         pDisc.Enabled = True
