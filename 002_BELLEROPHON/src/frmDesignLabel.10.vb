@@ -39,10 +39,9 @@ Partial Public Class frmDesignLabel
                 ' The new label's ID is taken first, and every copied field and parameter gets its
                 ' own GetNewSeed value.
                 labelID = GetNewSeed(myDAD)
-                sSQL = "INSERT INTO AGLABELTABLES(SYSLABELTABLES,SLABELNAME,ILABELWIDTH,ILABELHEIGHT) "
-                sSQL = sSQL & " VALUES (" & labelID & ",'" & Replace(txtLabName.Text, "'", "''") & "'," & CInt(txtLabelWidth.Text) & "," & CInt(txtLabelHeight.Text) & ")"
-                myOleDBComm.CommandText = sSQL
                 Try
+                    sSQL = "INSERT INTO AGLABELTABLES(SYSLABELTABLES,SLABELNAME,ILABELWIDTH,ILABELHEIGHT) "
+                    sSQL = sSQL & " VALUES (" & labelID & ",'" & Replace(txtLabName.Text, "'", "''") & "'," & CInt(txtLabelWidth.Text) & "," & CInt(txtLabelHeight.Text) & ")"
                     myOleDBComm.CommandText = sSQL
                     myOleDBComm.ExecuteScalar()
 
