@@ -27,7 +27,7 @@ Partial Public Class frmDesignLabel
     Dim t As Integer = 0
     Dim myC As Object
 
-    For l = 0 To Me.pnlLabel.Controls.Count - 1
+    For l = Me.pnlLabel.Controls.Count - 1 To 0 Step -1
 
       myC = Me.pnlLabel.Controls.Item(l)
 
@@ -39,9 +39,9 @@ Partial Public Class frmDesignLabel
         myC.location.y <= myObj.location.y + myObj.width Then
 
           myObj.controls.add(myC)
-          ' After the move the same coordinates are measured from the new parent panel instead of
-          ' pnlLabel.
-          myC.location = myC.location
+          ' After the move the coordinates are translated so they are measured from the new parent
+          ' panel instead of pnlLabel.
+          myC.location = New Point(myC.location.x - myObj.location.x, myC.location.y - myObj.location.y)
         End If
       End If
     Next l
@@ -62,6 +62,7 @@ Partial Public Class frmDesignLabel
 
     myRead = cmdH.ExecuteReader
 
+    Try
     While myRead.Read
       ' Chr(44) is a comma, so "STOCK,SUPPLIER" yields two table names to check for links.
       Dim tabList() As String = _
@@ -79,12 +80,14 @@ Partial Public Class frmDesignLabel
         Dim myReadL As OleDbDataReader
 
         myReadL = cmdL.ExecuteReader
+        myReadL.Close()
 
       Next
 
     End While
-
+    Finally
     myRead.Close()
+    End Try
 
   End Sub
 
@@ -256,7 +259,7 @@ Partial Public Class frmDesignLabel
         If bParamName = True Then
           s3GBCode.cMsgBoxOK("OK", "There is already a parameter " & _
           "with that name for the label " & _
-          myDR.Item("Label Name") & ".", "Error", True, True)
+          Me.grdViewBaseSQL.GetDataRow(Me.grdViewBaseSQL.FocusedRowHandle).Item("Label Name") & ".", "Error", True, True)
         ElseIf bFieldName = True Then
           s3GBCode.cMsgBoxOK("OK", "There is already " & _
           "a parameter with that database field.", "Error", True, True)
