@@ -62,19 +62,19 @@ Partial Public Class frmDesignLabel
             'look at last control...put this one below it on the far left
             'this is after it has done that though....now look at the location of the last control in the collection
 
-            newX = pnlLabel.Controls.Item(pnlLabel.Controls.Count - 1).Location.X 'new control now to have same x coord
-            ' The new top is the first control's top plus the last control's height plus a 5 px
-            ' gap. For example, a first control at y=5 and a last control 20 high give y=30.
+            newX = pnlLabel.Controls.Item(0).Location.X 'new control now to have same x coord
+            ' The new top is the top of control 0, the box placed last (bringtofront below puts
+            ' it first), plus its height plus a 5 px gap. For example, y=5 and 20 high give y=30.
             newY = pnlLabel.Controls.Item(0).Location.Y 'the y coordinate of the nth item (freshly placed item) is this....
-            newY = newY + pnlLabel.Controls.Item(pnlLabel.Controls.Count - 1).Height + 5 'is equal to the y coordinates of the previous + it's height
+            newY = newY + pnlLabel.Controls.Item(0).Height + 5 'is equal to the y coordinates of the previous + it's height
             ' If the box would run past the bottom of the panel, a new column starts at the top, 5
-            ' px right of the last control's right edge. For example, x=5 and width 100 give
+            ' px right of control 0's right edge. For example, x=5 and width 100 give
             ' x=110.
             If newY + myObj.HEIGHT > pnlLabel.Height Then 'if the new item is xx high, plus the newY (height of top left of new item measured from top of panel) 
                 'greater than height of panel....then new item is lower erm than the panel
                 'move it down to the far left, below the lowest item on the far right.
                 newY = 5
-                newX = 5 + pnlLabel.Controls.Item(pnlLabel.Controls.Count - 1).Location.X + pnlLabel.Controls.Item(pnlLabel.Controls.Count - 1).Width
+                newX = 5 + pnlLabel.Controls.Item(0).Location.X + pnlLabel.Controls.Item(0).Width
             End If
         End If
         ' This location replaces whatever the caller set before calling, so findSpace alone
@@ -258,7 +258,7 @@ Partial Public Class frmDesignLabel
             myReader.Close()
 
         ElseIf fieldName <> "" And labelID = 0 Then
-            grdViewFields.ActiveFilterString = "Dtb_Name = '" & fieldName & "'"
+            grdViewFields.ActiveFilterString = "Dtb_Name = '" & fieldName.Replace("'", "''") & "'"
             If grdViewFields.RowCount > 0 Then
                 Dim myRow As DataRow = grdViewFields.GetDataRow(0)
                 myRow("On Label") = "Yes"
@@ -545,7 +545,7 @@ Partial Public Class frmDesignLabel
                 ' select list. For example, "SELECT a FROM t" gives InStr 10, index 9, and saves
                 ' "FROM t".
                 Dim mySQLstarts As Integer = InStr(mySQLBase.ToUpper, "FROM") - 1
-                If Not mySQLBase = "" Then
+                If Not mySQLBase = "" AndAlso mySQLstarts >= 0 Then
                     mySQLBase = mySQLBase.Substring(mySQLstarts, mySQLBase.Length - mySQLstarts)
                     'convert to labelTable
                     If RadioGroup1.SelectedIndex = 0 Then ' add to label tables
