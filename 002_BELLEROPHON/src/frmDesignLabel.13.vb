@@ -18,6 +18,7 @@ Partial Public Class frmDesignLabel
         sqlCode = CType(myfrmSQLTool.meSQL, TextEdit).Text
         ' Line breaks and spaces become commas, so a single split separates every word.
         sqlCode = sqlCode.Replace(Chr(13), ",")
+        sqlCode = sqlCode.Replace(Chr(10), ",")
         sqlCode = sqlCode.Replace(" ", ",")
         Dim s3GBCodeParts() As String = sqlCode.Split(",")
         Dim seperators(0) As Char
@@ -27,14 +28,14 @@ Partial Public Class frmDesignLabel
             s3GBCodeParts(X) = LTrim(s3GBCodeParts(X))
             If s3GBCodeParts(X).ToUpper.StartsWith("S3") Or s3GBCodeParts(X).ToUpper.StartsWith("AG") Then
                 If Not s3GBCodeParts(X).Contains(".") Then
-                    ' The duplicate check is a substring test on the list, so a name contained in
-                    ' one already listed is not added again.
-                    If Not SQLTables.Contains(s3GBCodeParts(X).ToUpper) Then SQLTables = SQLTables + s3GBCodeParts(X).ToUpper + ","
+                    ' The duplicate check matches whole names in the comma list, so each name is
+                    ' added only once.
+                    If Not ("," & SQLTables).Contains("," & s3GBCodeParts(X).ToUpper & ",") Then SQLTables = SQLTables + s3GBCodeParts(X).ToUpper + ","
                 Else
                     ' For a qualified name, only the part before the first dot is kept, e.g.
                     ' "AGLABELTABLES.SLABELNAME" gives "AGLABELTABLES".
                     Dim tempTables As String = s3GBCodeParts(X).Substring(0, s3GBCodeParts(X).IndexOf(".")).ToUpper
-                    If Not SQLTables.Contains(tempTables) Then SQLTables = SQLTables + tempTables.ToUpper + ","
+                    If Not ("," & SQLTables).Contains("," & tempTables & ",") Then SQLTables = SQLTables + tempTables.ToUpper + ","
                 End If
             End If
         Next
