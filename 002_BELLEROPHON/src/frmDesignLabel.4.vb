@@ -148,6 +148,7 @@ Partial Public Class frmDesignLabel
                 Dim iX, iY As Integer
                 Dim bFONTBOLD, bFONTITALIC, bFONTUNDERLINE As Boolean
                 Dim fStyle As FontStyle = FontStyle.Regular
+                Dim rowFont As Font = Nothing
                 While daReader.Read
                     For i = 0 To daReader.FieldCount - 1
                         Dim Lbl As New System.Windows.Forms.Label
@@ -183,7 +184,9 @@ Partial Public Class frmDesignLabel
                                         fStyle = FontStyle.Underline
                                     End If
                                 End If
-                                myFont = New Font(CType(aryPictures(X1, 9), String), CType(aryPictures(X1, 10), Single), fStyle)
+                                If rowFont IsNot Nothing Then rowFont.Dispose()
+                                rowFont = New Font(CType(aryPictures(X1, 9), String), CType(aryPictures(X1, 10), Single), fStyle)
+                                myFont = rowFont
                                 Exit For
                             End If
 
@@ -192,6 +195,7 @@ Partial Public Class frmDesignLabel
                         Lbl.Width = Lbl.Text.Length * 3
                     Next
                 End While
+                If rowFont IsNot Nothing Then rowFont.Dispose()
 
                 If Not daReader.HasRows Then
                     bError = True
