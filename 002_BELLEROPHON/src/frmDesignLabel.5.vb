@@ -140,9 +140,8 @@ Partial Public Class frmDesignLabel
                 cmdDelete.Parameters.AddWithValue("?", tabName)
                 cmdDelete.Parameters.AddWithValue("?", fieldName)
                 cmdDelete.Parameters.AddWithValue("?", currField.font.name.ToString())
-                ' Every element is saved with the size currently shown in cbFontSize, not its own
-                ' font size.
-                cmdDelete.Parameters.AddWithValue("?", cbFontSize.Text)
+                ' Every element is saved with its own font size.
+                cmdDelete.Parameters.AddWithValue("?", currField.font.Size)
             Next
             strComm = strComm & "UPDATE AGLABELTABLES SET ILABELWIDTH = " & pnlLabel.Width & ", ILABELHEIGHT = " & pnlLabel.Height & ", SLABELNAME = ? WHERE SYSLABELTABLES = " & labelID
             ' Added last because the label-name placeholder is the final "?" in the batch.
@@ -179,6 +178,8 @@ Partial Public Class frmDesignLabel
         While nreader.Read
             cbLabels.Items.Add(nreader.Item("Label Name"))
         End While
+        nreader.Close()
+        ncmd.Dispose()
 
         getLabelTables()
         resizeLabel()
