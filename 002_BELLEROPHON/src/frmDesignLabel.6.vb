@@ -64,7 +64,7 @@ Partial Public Class frmDesignLabel
         Catch ex As Exception
 
         End Try
-        If Not bLoading Then bUpdateMade = True
+        If Not bLoading And e.Button <> Windows.Forms.MouseButtons.None Then bUpdateMade = True
     End Sub
 
     Private Sub pnlLabel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -126,7 +126,7 @@ Partial Public Class frmDesignLabel
 
 
                 ' Moves the box back so its bottom edge stays inside the label. The right edge
-                ' uses half the width, so with myW 400 and width 100 the left becomes 350.
+                ' uses the width the same way, so with myW 400 and width 100 the left becomes 300.
                 If newY + sender.height > myH Then
                     sender.top = myH - sender.height
                 ElseIf newY < 0 Then
@@ -134,7 +134,7 @@ Partial Public Class frmDesignLabel
                 End If
 
                 If newX + sender.width > myW Then
-                    sender.left = myW - sender.WIDTH / 2
+                    sender.left = myW - sender.WIDTH
                 ElseIf newX < 0 Then
                     sender.left = 5
                 End If
@@ -153,7 +153,7 @@ Partial Public Class frmDesignLabel
         If e.KeyCode = Keys.Delete Then
             ' Finds the field row whose Dtb_Name matches the box text and clears its "On Label"
             ' mark. The filter is reset afterwards so the grid shows every field again.
-            grdViewFields.ActiveFilterString = "Dtb_Name = '" & sender.text & "'"
+            grdViewFields.ActiveFilterString = "Dtb_Name = '" & CStr(sender.text).Replace("'", "''") & "'"
             If grdViewFields.RowCount > 0 Then
                 myRow = grdViewFields.GetDataRow(0)
                 myRow.Item("On Label") = ""
