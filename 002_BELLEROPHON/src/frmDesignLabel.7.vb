@@ -27,7 +27,7 @@ Partial Public Class frmDesignLabel
         selectFields = "SELECT * FROM AGSTOCKLABEL WHERE BBARCODE <> 'TRUE' AND SYSLABELTABLES = " & labelID
         sCMD.CommandText = selectFields
         sRDR = sCMD.ExecuteReader
-        defineFont = New Font(New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte)), FontStyle.Bold)
+        defineFont = New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
 
         virtualFieldSelect = ""
         Dim stockvirtualFieldSelect As String = ""
@@ -64,7 +64,7 @@ Partial Public Class frmDesignLabel
                 If cbLabels.SelectedItem = "Machine Label" Then
                     If sRDR.Item("sTabName").ToString.ToUpper = "S3ROUTESTAGES" Then
                         stockvirtualFieldSelect = stockvirtualFieldSelect & sRDR.Item("sTabName") & "." & sRDR.Item("sFieldName") & ","
-                    ElseIf sRDR.Item("sTabName").ToString.ToUpper = "AGSTOCKSUBTYPES" Or sRDR.Item("sTabName").ToString.ToUpper = "AGSTOCKSTRUCTURE" Or sRDR.Item("sTabName").ToString.ToUpper = "agSTOCKWORKSUBSTYPE" Then
+                    ElseIf sRDR.Item("sTabName").ToString.ToUpper = "AGSTOCKSUBTYPES" Or sRDR.Item("sTabName").ToString.ToUpper = "AGSTOCKSTRUCTURE" Or sRDR.Item("sTabName").ToString.ToUpper = "AGSTOCKWORKSUBSTYPE" Then
                         workSQL = workSQL & sRDR.Item("sTabName") & "." & sRDR.Item("sFieldName") & ","
                     Else
                         virtualFieldSelect = virtualFieldSelect & sRDR.Item("sTabName") & "." & sRDR.Item("sFieldName") & ","
@@ -83,9 +83,11 @@ Partial Public Class frmDesignLabel
                 [paramArray](selectCNT, 8) = sRDR.Item("sBCFormulaID")
                 [paramArray](selectCNT, 9) = sRDR.Item("iTextSize")
                 [paramArray](selectCNT, 10) = sRDR.Item("sFont")
+                [paramArray](selectCNT, 11) = CInt(newFontStyle).ToString
                 selectCNT += 1
             Else
-                defineFont = New Font(New Font(sRDR.Item("sFont").ToString, CSng(sRDR.Item("iTextSize")), newFontStyle, GraphicsUnit.Point, CType(0, Byte)), newFontStyle)
+                defineFont.Dispose()
+                defineFont = New Font(sRDR.Item("sFont").ToString, CSng(sRDR.Item("iTextSize")), newFontStyle, GraphicsUnit.Point, CType(0, Byte))
                 grfx.DrawString(sRDR.Item("sTabName").ToString, defineFont, Brushes.Black, CInt(sRDR.Item("iXPos")), CInt(sRDR.Item("iYPos")))
             End If
         End While
@@ -104,6 +106,7 @@ Partial Public Class frmDesignLabel
                     For selectCNT = 0 To sRDR.FieldCount - 1
                         Dim labelText2 = New Label
                         Dim textSize As Integer = 0
+                        Dim fieldStyle As FontStyle = FontStyle.Regular
                         labelText2.BackColor = Color.Transparent
                         Dim translationCheck As Integer
                         labelText2.Text = s3GBCode.FixNull(sRDR.Item(selectCNT))
@@ -113,13 +116,15 @@ Partial Public Class frmDesignLabel
                                 X = [paramArray](translationCheck, 5)
                                 Y = [paramArray](translationCheck, 4)
                                 textSize = [paramArray](translationCheck, 9)
+                                fieldStyle = CType(CInt([paramArray](translationCheck, 11)), FontStyle)
                                 Exit For
                             End If
                         Next
 
                         If textSize = 0 Then textSize = 10
 
-                        defineFont = New Font(("Tahoma"), textSize, newFontStyle, GraphicsUnit.Point, CType(0, Byte), False)
+                        defineFont.Dispose()
+                        defineFont = New Font(("Tahoma"), textSize, fieldStyle, GraphicsUnit.Point, CType(0, Byte), False)
 
                         grfx.DrawString(labelText2.Text, defineFont, Brushes.Black, X, Y)
                     Next
@@ -127,6 +132,7 @@ Partial Public Class frmDesignLabel
                 sRDR.Close()
             Catch ex As System.Exception
                 myPublicImageView.Dispose()
+                If Not sRDR.IsClosed Then sRDR.Close()
                 s3GBCode.cMsgBoxOK("OK", "There has been an error generating the label preview, please check the parameters input.", "Error", True, True)
                 Return
             End Try
@@ -147,11 +153,13 @@ Partial Public Class frmDesignLabel
                 End If
             Catch ex As System.Exception
                 myPublicImageView.Dispose()
+                sRDR.Close()
                 s3GBCode.cMsgBoxOK("OK", "There has been an error generating a bar code value, please check the parameters you have entered.", "Error", True, True)
                 Return
             End Try
         End While
         sRDR.Close()
+        defineFont.Dispose()
     End Sub
     Public Sub generatePreviewOLD(ByVal grfx As Drawing.Graphics, ByRef labelID As Integer)
         Dim [paramArray]() As String
@@ -232,7 +240,7 @@ Partial Public Class frmDesignLabel
             workFields = ""
             While sRDR.Read
                 If s3GBCode.FixNullBool(sRDR.Item("bLabel")) = False Then
-                    If Not s3GBCode.FixNull(sRDR.Item("sTabName")) = "S3ROUTESTAGES" Then
+                    If Not s3GBCode.FixNull(sRDR.Item("sTabName")).ToUpper = "S3ROUTESTAGES" Then
                         subsQ = subsQ & sRDR.Item("sFieldName") & ","
                     Else
                         workFields = workFields & sRDR.Item("sFieldName") & ","
@@ -255,7 +263,7 @@ Partial Public Class frmDesignLabel
         End If
 
         'Then we do the critical parts, like understand the bar codes.
-        defineCMD = "SELECT * FROM AGSTOCKLABEL WHERE BBARCODE = 'TRUE'"
+        defineCMD = "SELECT * FROM AGSTOCKLABEL WHERE BBARCODE = 'TRUE' AND SYSLABELTABLES = " & labelID
         fieldCMD.CommandText = defineCMD
         sRDR = fieldCMD.ExecuteReader
         While sRDR.Read
@@ -264,6 +272,7 @@ Partial Public Class frmDesignLabel
             bcImage = getBarCode(sRDR.Item("sysStockLabel"))
             grfx.DrawImage(bcImage, CInt([paramArray](6)), CInt([paramArray](5)))
         End While
+        sRDR.Close()
     End Sub
 
     Public Function getRoutingString(ByVal pCode As String, ByRef selFields As String) As String
@@ -301,6 +310,7 @@ Partial Public Class frmDesignLabel
                 RoutingString = RoutingString & oDRD(startyVal).ToString & ", "
             Next
         End While
+        oDRD.Close()
 
         If Not RoutingString = "" Then
             RoutingString = RoutingString.Substring(0, RoutingString.Length - 2)
