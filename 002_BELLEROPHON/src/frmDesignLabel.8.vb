@@ -90,6 +90,7 @@ Partial Public Class frmDesignLabel
                     wFName = wFName & " L:" & startDS2("startX") & ":" & startDS2("sCode")
                 End If
             End While
+            startDS2.Close()
         End While
         startDS.Close()
         Return wFName
@@ -134,6 +135,7 @@ Partial Public Class frmDesignLabel
             Try
                 startDS2 = startCmd.ExecuteReader
             Catch ex As Exception
+                startDS.Close()
                 Return Nothing
             End Try
 
@@ -144,6 +146,7 @@ Partial Public Class frmDesignLabel
                     myRes = myRes & startDS2(iCounter)
                 Next
             End While
+            startDS2.Close()
             BCGen.DataToEncode = myRes
             If s3GBCode.FixNullBool(startDS("bShowValue")) = True Then
                 BCGen.ShowText = True
@@ -195,6 +198,7 @@ Partial Public Class frmDesignLabel
                 tStr = retVal(i)
             Next
         End While
+        startDS.Close()
 
         Return retVal
     End Function
@@ -205,7 +209,7 @@ Partial Public Class frmDesignLabel
     'Date Created: 10/4/2006
     '*****************************************************
     Public Sub myImageView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim g As Graphics = sender.CreateGraphics
+        Dim g As Graphics = e.Graphics
         If bPainted = False Then  'this keeps the image from being painted more than once for one document
             getLabelObjects(g)
             If bError = True Then
@@ -308,7 +312,8 @@ Partial Public Class frmDesignLabel
         Dim tVar As String
         Dim iCounter As Integer
         Select Case rdGrpBCAdd.SelectedIndex
-            Case 0 And txtBarCodeText.Text <> ""
+            Case 0
+                If txtBarCodeText.Text = "" Then Exit Sub
                 If txtBarCodeText.Text.Contains(" ") = True Then
                     s3GBCode.cMsgBoxOK("OK", "Please remove any spaces you have in the text.", "No Spaces Allowed", True, True)
                     Exit Sub
@@ -316,7 +321,8 @@ Partial Public Class frmDesignLabel
                 txtBCFormula.Visible = True
                 btnSaveBC.Enabled = True
                 txtBCFormula.Text = txtBCFormula.Text & " " & s3GBCode.CheckString(txtBarCodeText.Text)
-            Case 1 And chFields.SelectedItems.Count > 0
+            Case 1
+                If chFields.CheckedItems.Count = 0 Then Exit Sub
                 txtBCFormula.Visible = True
                 btnSaveBC.Enabled = True
                 tVar = ""
