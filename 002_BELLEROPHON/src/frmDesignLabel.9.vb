@@ -411,6 +411,7 @@ Partial Public Class frmDesignLabel
                 End If
             Next
         End While
+        theDR.Close()
     End Sub
 
     Function checkLabel(ByVal sTableName As String) As Boolean
