@@ -244,18 +244,24 @@ Public Class frmDispAddRoute
                         bFound = True
                     End If
                 Loop Until bFound Or ChkError.EOF
-                CheckExists = "OK"
-                sAddress = sAddress & FixNull(ChkError.Fields("STR").Value) & ", "
-                sAddress = sAddress & FixNull(ChkError.Fields("DLO").Value) & ", "
-                sAddress = sAddress & FixNull(ChkError.Fields("TWN").Value) & ", "
-                sAddress = sAddress & FixNull(ChkError.Fields("CTT").Value) & ", "
-                ' The address is built as street, locality, town, county, then the search text
-                ' itself.
-                sAddress = sAddress & mySearchText
-                myTextBox.Text = sAddress
+                If bFound Then
+                    CheckExists = "OK"
+                    sAddress = sAddress & FixNull(ChkError.Fields("STR").Value) & ", "
+                    sAddress = sAddress & FixNull(ChkError.Fields("DLO").Value) & ", "
+                    sAddress = sAddress & FixNull(ChkError.Fields("TWN").Value) & ", "
+                    sAddress = sAddress & FixNull(ChkError.Fields("CTT").Value) & ", "
+                    ' The address is built as street, locality, town, county, then the search text
+                    ' itself.
+                    sAddress = sAddress & mySearchText
+                    myTextBox.Text = sAddress
 
-                myGridRef.E = ChkError.Fields("GRE").Value
-                myGridRef.N = ChkError.Fields("GRN").Value
+                    myGridRef.E = ChkError.Fields("GRE").Value
+                    myGridRef.N = ChkError.Fields("GRN").Value
+                Else
+                    myGridRef.E = 0
+                    myGridRef.N = 0
+                    myTextBox.Text = sAddress
+                End If
             Else
                 ' When nothing matches, the coordinates are reset to 0,0 and the address box is
                 ' emptied.
@@ -437,6 +443,7 @@ Public Class frmDispAddRoute
                         cMsgBoxOK("Ok", "The Route Name you are trying to add already exists.", "Duplicate Route Name", False, False)
                         bErr = True
                     End If
+                    myRS.Close()
                 End If
             End If
 
