@@ -200,6 +200,8 @@ Public Class frmDispAddVan
         cboxVanSize.Text = ""
         txtVanDistance.Text = ""
         txtVanCapacity.Text = ""
+        cbOutlet.SelectedIndex = -1
+        cbOutlet.Text = ""
         txtAssignDriver.Text = ""
         txtAddedBy.Text = ""
         txtAddDate.Text = ""
@@ -299,7 +301,7 @@ Public Class frmDispAddVan
                         ' here and lands in the Catch below.
                         SQL = SQL & arrVANTYPES(cboxVanSize.SelectedIndex).SYSID.ToString & ","
                         If cbOutlet.Text <> "" Then
-                            SQL = SQL & arrOUTLETS(cbOutlet.SelectedIndex).SYSID.ToString & ",'"
+                            SQL = SQL & arrOUTLETS(cbOutlet.FindStringExact(cbOutlet.Text)).SYSID.ToString & ",'"
                         Else
                             ' -1 is stored when no outlet is given. GetVanDetails then gets an
                             ' empty OUTNAME through the outer join and isnull.
@@ -326,7 +328,7 @@ Public Class frmDispAddVan
                         SQL = "UPDATE s3DISPVANS SET vNAME='" & VanName & "',"
                         SQL = SQL & "vSIZE=" & arrVANTYPES(cboxVanSize.SelectedIndex).SYSID.ToString & ","
                         If cbOutlet.Text <> "" Then
-                            SQL = SQL & "vOUTLET=" & arrOUTLETS(cbOutlet.SelectedIndex).SYSID.ToString & ","
+                            SQL = SQL & "vOUTLET=" & arrOUTLETS(cbOutlet.FindStringExact(cbOutlet.Text)).SYSID.ToString & ","
                         Else
                             SQL = SQL & "vOUTLET=-1,"
                         End If
@@ -397,7 +399,7 @@ Public Class frmDispAddVan
             ' TextChanged.
             myOriginalVanName = myRs.Fields("VNAME").Value
             txtVanName.Text = myRs.Fields("VNAME").Value
-            cboxVanSize.Text = myRs.Fields("VSIZENAME").Value
+            cboxVanSize.Text = FixNull(myRs.Fields("VSIZENAME").Value)
             If myRs.Fields("OUTNAME").Value = "" Then
                 ' This needs at least one outlet in the list. With an empty list it throws, and
                 ' the Catch reports it.
@@ -408,7 +410,7 @@ Public Class frmDispAddVan
             End If
             txtVanDistance.Text = myRs.Fields("VDIST").Value
             txtVanCapacity.Text = myRs.Fields("VCAPACITY").Value
-            txtAssignDriver.Text = myRs.Fields("VDRIVER").Value
+            txtAssignDriver.Text = FixNull(myRs.Fields("VDRIVER").Value)
             txtAddedBy.Text = myRs.Fields("AFORENAME").Value + " " + myRs.Fields("ASURNAME").Value
             txtAddDate.Text = Format(myRs.Fields("ADATE").Value, "dd/MM/yyyy HH:mm")
             txtLastModBy.Text = myRs.Fields("MFORENAME").Value + " " + myRs.Fields("MSURNAME").Value
