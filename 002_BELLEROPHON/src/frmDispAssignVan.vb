@@ -91,10 +91,10 @@ Public Class frmDispAssignVan
                         ' handlers read it back to build their SQL.
                         lItem = New ListViewItem(myTY)
                         lItem.SubItems.Add(rsTemp.Fields("NAME").Value)
-                        lItem.SubItems.Add(rsTemp.Fields("SIZE").Value)
+                        lItem.SubItems.Add(FixNull(rsTemp.Fields("SIZE").Value))
                         lItem.SubItems.Add(rsTemp.Fields("DIST").Value)
                         lItem.SubItems.Add(rsTemp.Fields("CAPACITY").Value)
-                        lItem.SubItems.Add(rsTemp.Fields("DRIVER").Value)
+                        lItem.SubItems.Add(FixNull(rsTemp.Fields("DRIVER").Value))
                         .Items.AddRange(New ListViewItem() {lItem})
                         rsTemp.MoveNext()
                     Next i
@@ -400,13 +400,13 @@ Public Class frmDispAssignVan
                         cmd.CommandText = strSQL
                         cmd.Connection = .myOleConnection
                         cmd.ExecuteScalar()
+                        cMsgBoxOK("Ok", "The Van Assignment was Deleted.", "Delete Confirmed", False, False)
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "There was an Error Deleting the Van Assignment.", "Error", False, False)
                     End Try
                 End With
                 PopVanAssignments()
                 btnRemoveVan.Enabled = False
-                cMsgBoxOK("Ok", "The Van Assignment was Deleted.", "Delete Confirmed", False, False)
             End If
         Else
             cMsgBoxOK("Ok", "You cannot Delete this Assigned Van as Orders are Assigned to it. You can only change the Van Assignment.", "Delete Error", False, False)
