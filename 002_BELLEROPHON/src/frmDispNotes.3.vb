@@ -65,9 +65,9 @@ Partial Public Class frmDispNotes
         myDefDate = myStartDate
 
         lblStartDate.Text = Format(myStartDate, "dd/MM/yyyy")
-        ' The formatted text is converted back to a Date, so the picker gets the week start
-        ' without the time of day. dtpTo is six days later, the Sunday.
-        dtpFrom.Value = Format(myStartDate, "dd/MM/yyyy")
+        ' Taking the Date part gives the picker the week start without the time of day. dtpTo is
+        ' six days later, the Sunday.
+        dtpFrom.Value = myStartDate.Date
         dtpTo.Value = dtpFrom.Value.AddDays(+6)
 
         ChangeLabelDates()
@@ -83,7 +83,7 @@ Partial Public Class frmDispNotes
         lblStartDate.Text = Format(myStartDate, "dd/MM/yyyy")
         ' Same steps as FormStart, one week earlier. myStartDate keeps its time of day, and only
         ' the displayed values drop it.
-        dtpFrom.Value = Format(myStartDate, "dd/MM/yyyy")
+        dtpFrom.Value = myStartDate.Date
         dtpTo.Value = dtpFrom.Value.AddDays(+6)
 
         ChangeLabelDates()
@@ -96,7 +96,7 @@ Partial Public Class frmDispNotes
         myStartDate = myStartDate.AddDays(7)
 
         lblStartDate.Text = Format(myStartDate, "dd/MM/yyyy")
-        dtpFrom.Value = Format(myStartDate, "dd/MM/yyyy")
+        dtpFrom.Value = myStartDate.Date
         dtpTo.Value = dtpFrom.Value.AddDays(+6)
 
         ChangeLabelDates()
@@ -108,7 +108,7 @@ Partial Public Class frmDispNotes
         Dim myDate As Date
         ' The day labels hold the only copy of each column's date. PopTreeViews reads them back
         ' with CDate, so this must run before PopTreeViews.
-        myDate = Format(myStartDate, "dd/MM/yyyy")
+        myDate = myStartDate.Date
         SetLabelCol(Label1)
 
         lblMonDate.Text = myDate
@@ -211,8 +211,8 @@ Partial Public Class frmDispNotes
         mySQL = mySQL & "s3DISPROUTESCHED ON s3DISPROUTESCHEDID.SYSID = s3DISPROUTESCHED.sROUTEID LEFT OUTER JOIN "
         mySQL = mySQL & "s3DISPROUTES ON s3DISPROUTESCHEDID.sSCHEDID = s3DISPROUTES.SYSID RIGHT OUTER JOIN "
         mySQL = mySQL & "s3DISPSCHEDULEDROUTES ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID "
-        ' The query sends the date as MM/dd/yyyy text, whatever format the labels use.
-        mySQL = mySQL & "WHERE (s3DISPSCHEDULEDROUTES.dDATE = '" & Format(myDelDate, "MM/dd/yyyy") & "')"
+        ' The query sends the date as yyyyMMdd text, whatever format the labels use.
+        mySQL = mySQL & "WHERE (s3DISPSCHEDULEDROUTES.dDATE = '" & myDelDate.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "')"
 
         ' Cursor type 1 is a keyset cursor, so RecordCount gives a real count. A forward-only
         ' cursor returns -1.
@@ -287,6 +287,7 @@ Partial Public Class frmDispNotes
                         Else
 
                             myCollectionNode.ForeColor = Color.Blue
+                            myTypeCode = ""
                         End If
 
                         myCollectionNode.Text = "SO" & myCollectionRS("oORDERID").Value.ToString & myTypeCode
@@ -399,7 +400,7 @@ Partial Public Class frmDispNotes
                 "FROM s3ORDERSCHEDROUTES LEFT OUTER JOIN " & _
                 "s3DISPSCHEDULEDROUTES ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID RIGHT OUTER JOIN " & _
                 "s3ORDERS ON s3ORDERSCHEDROUTES.oORDERID = s3ORDERS.SYSID RIGHT OUTER JOIN " & _
-                "s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID WHERE s3ORDERINFO.sCOLLECTDATE = '" & Format(myCollectDate, "MM/dd/yyyy") & "' ORDER BY sORDERID ASC"
+                "s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID WHERE s3ORDERINFO.sCOLLECTDATE = '" & myCollectDate.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' ORDER BY sORDERID ASC"
 
         myRouteRS.Open(mySQL, myDad.myConnection, 1, -1)
 
@@ -489,7 +490,7 @@ Partial Public Class frmDispNotes
                     myItemNode.BackColor = Color.MistyRose
                 End If
                 myItemNode.Text = myItemRS("sQTY").Value.ToString + " " + myItemRS("sOURCODE").Value
-                myItemNode.Tag = myItemRS("SYSID").Value.ToString
+                If myItemNode.Tag Is Nothing Then myItemNode.Tag = myItemRS("SYSID").Value.ToString
                 myNode.Nodes.Add(myItemNode)
                 myItemRS.MoveNext()
             End While
