@@ -343,6 +343,8 @@ Partial Public Class frmDispNotes
         ' Start and end pages of 0 print the whole report, collated, with the number of copies
         ' taken from nCopies.
         crReportDocument.PrintToPrinter(Convert.ToInt32(nCopies.Value), True, 0, 0)
+        frmCR.crRPT.ReportSource = Nothing
+        frmCR.Dispose()
 
     End Sub
 
@@ -362,6 +364,8 @@ Partial Public Class frmDispNotes
         frmCR.crRPT.SelectionFormula = selstring
         frmCR.crRPT.RefreshReport()
         crReportDocument.PrintToPrinter(Convert.ToInt32(nCopies.Value), True, 0, 0)
+        frmCR.crRPT.ReportSource = Nothing
+        frmCR.Dispose()
 
     End Sub
 
@@ -526,7 +530,7 @@ Partial Public Class frmDispNotes
         lbDates.Height = pLeft.Height - lbDates.Top
         lbDates.Items.Clear()
 
-        myBaseDate = CDate(lblStartDate.Text)
+        myBaseDate = myStartDate.Date
         ' Builds nine entries in order: four earlier weeks at 28, 21, 14 and 7 days back, then the
         ' current start date, then four later weeks at 7, 14, 21 and 28 days ahead.
         iDayMoveBack = 7 * 4
@@ -556,8 +560,8 @@ Partial Public Class frmDispNotes
 
     Private Sub btnThisWeek_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnThisWeek.Click
         lblStartDate.Text = Format(myDefDate, "dd/MM/yyyy")
-        ' Round-tripping through a dd/MM/yyyy string drops the time of day from myDefDate.
-        dtpFrom.Value = CDate(Format(myDefDate, "dd/MM/yyyy"))
+        ' Taking the Date part drops the time of day from myDefDate.
+        dtpFrom.Value = myDefDate.Date
         ' From plus 6 days covers a seven-day week, with both ends inclusive.
         dtpTo.Value = dtpFrom.Value.AddDays(6)
         ' myStartDate is updated before the day labels and trees are refreshed.
