@@ -8,7 +8,7 @@ Partial Public Class frmDispNotes
         ' culture can parse.
         mySelDate = Trim(lbDates.SelectedItem)
         lblStartDate.Text = mySelDate
-        dtpFrom.Value = Format(mySelDate, "dd/MM/yyyy")
+        dtpFrom.Value = mySelDate.Date
         dtpTo.Value = dtpFrom.Value.AddDays(6)
         myStartDate = mySelDate
         ' Labels are updated before the trees are rebuilt for the new week.
@@ -85,7 +85,7 @@ Partial Public Class frmDispNotes
             Dim myNode As System.Windows.Forms.TreeNode = Nothing
             Dim myChildNode As System.Windows.Forms.TreeNode = Nothing
             Dim myCurTreeViewT As System.Windows.Forms.TreeView = Nothing
-            Dim mnyTVTemp As System.Windows.Forms.TreeView = Nothing
+            Dim mnyTVTemp As System.Windows.Forms.TreeView = myCurTreeView
             Dim myFound As Boolean = False
 
             ' Scans every day's tree inside the panels of pSched, not only the selected day.
@@ -94,10 +94,9 @@ Partial Public Class frmDispNotes
                     For Each myCtrl1 In myCtrl.Controls
                         If TypeOf myCtrl1 Is System.Windows.Forms.TreeView Then
                             myCurTreeViewT = myCtrl1
-                            mnyTVTemp = myCurTreeView
                             ' TickAllOrders works on myCurTreeView, so it is pointed at each tree
-                            ' in turn to clear that tree's ticks after its notes print. When the
-                            ' loop ends it refers to the last tree scanned.
+                            ' in turn to clear that tree's ticks after its notes print. The
+                            ' selected day is put back when the loop ends.
                             myCurTreeView = myCurTreeViewT
                             For Each myNode In myCurTreeViewT.Nodes
                                 For Each myChildNode In myNode.Nodes
@@ -117,6 +116,7 @@ Partial Public Class frmDispNotes
                 End If
             Next
 
+            myCurTreeView = mnyTVTemp
             Cursor.Current = Cursors.Default
             If myFound Then
                 cMsgBoxOK("Ok", "The Collection Notes for the Ticked Orders were Printed.", "Success", False, False)
@@ -145,6 +145,9 @@ Partial Public Class frmDispNotes
         End With
         ' Two collated copies. Start and end pages of 0 print all pages.
         myLOCReport.PrintToPrinter(2, True, 0, 0)
+        myRPT.Dispose()
+        myLOCReport.Close()
+        myLOCReport.Dispose()
     End Sub
 
     Private Sub txtFindSO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFindSO.KeyDown
@@ -217,7 +220,7 @@ Partial Public Class frmDispNotes
             End Select
             myStartDate = myDate.AddDays(-myD)
             lblStartDate.Text = Format(myStartDate, "dd/MM/yyyy")
-            dtpFrom.Value = Format(myStartDate, "dd/MM/yyyy")
+            dtpFrom.Value = myStartDate.Date
             dtpTo.Value = dtpFrom.Value.AddDays(6)
             Call ChangeLabelDates()
             ' The trees must be rebuilt for the order's week before searching them for its node.
@@ -328,7 +331,7 @@ Partial Public Class frmDispNotes
             Dim myNode As System.Windows.Forms.TreeNode = Nothing
             Dim myChildNode As System.Windows.Forms.TreeNode = Nothing
             Dim myCurTreeViewT As System.Windows.Forms.TreeView = Nothing
-            Dim mnyTVTemp As System.Windows.Forms.TreeView = Nothing
+            Dim mnyTVTemp As System.Windows.Forms.TreeView = myCurTreeView
             Dim myRPTDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
 
             ' The report is loaded once and reused for every delivery note in both passes.
@@ -345,7 +348,6 @@ Partial Public Class frmDispNotes
                         For Each myCtrl1 In myCtrl.Controls
                             If TypeOf myCtrl1 Is System.Windows.Forms.TreeView Then
                                 myCurTreeViewT = myCtrl1
-                                mnyTVTemp = myCurTreeView
                                 myCurTreeView = myCurTreeViewT
                                 For Each myNode In myCurTreeViewT.Nodes
                                     For Each myChildNode In myNode.Nodes
@@ -379,6 +381,7 @@ Partial Public Class frmDispNotes
                 Next
             Next
 
+            myCurTreeView = mnyTVTemp
             Cursor.Current = Cursors.Default
             If myFound Then
                 cMsgBoxOK("Ok", "The Delivery Notes for the Ticked Orders were Printed.", "Success", False, False)
@@ -415,6 +418,7 @@ Partial Public Class frmDispNotes
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
 
     End Sub
 

@@ -35,6 +35,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub Refresh()
         End Sub
 
+        ' Unloads the report; the stand-in holds no file open.
+        Public Sub Close()
+            _IsLoaded = False
+        End Sub
+
         Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
             PdfWriter.Write(fileName, Lines())
         End Sub
