@@ -40,9 +40,9 @@ Partial Public Class frmDispNotes
         Dim myScrap As TreeView = Nothing
         Dim bTicksPresent As Boolean = False
         Dim UpdateOK As Boolean = False
-        ' Formatting to a date-only string and converting back drops the time of day. DelDate is
-        ' therefore today at midnight, and ticks in today's column do not count as future.
-        Dim DelDate As DateTime = Format(Now, "dd/MM/yyyy")
+        ' Taking the Date part drops the time of day. DelDate is therefore today at midnight, and
+        ' ticks in today's column do not count as future.
+        Dim DelDate As DateTime = Now.Date
 
         ' The first pass only looks for ticks on future days. It changes nothing and stops at the
         ' first one found.
@@ -106,13 +106,14 @@ Partial Public Class frmDispNotes
             Cursor.Current = Cursors.WaitCursor
             Dim NodeFound As Boolean = False
             Dim AnyTicks As Boolean = False
+            myScrap = myCurTreeView
+            Try
 
             For Each myObj In pSched.Controls
                 If TypeOf (myObj) Is Panel Then
                     For Each myTVObj In myObj.Controls
                         If TypeOf (myTVObj) Is TreeView Then
                             myTV = myTVObj
-                            myScrap = myCurTreeView
                             ' TickAllOrders runs after each tree with myCurTreeView pointing at
                             ' the tree just processed.
                             myCurTreeView = myTV
@@ -158,7 +159,13 @@ Partial Public Class frmDispNotes
             Else
                 cMsgBoxOK("Ok", "There are no Items Ticked.", "No Ticked Items", False, False)
             End If
-            btnDespatchItems.Enabled = True
+            Catch ex As Exception
+                cMsgBoxOK("Ok", "Error on Despatch of Items.", "Error", False, False)
+            Finally
+                myCurTreeView = myScrap
+                Cursor.Current = Cursors.Default
+                btnDespatchItems.Enabled = True
+            End Try
         End If
     End Sub
 
@@ -167,6 +174,7 @@ Partial Public Class frmDispNotes
             UpdateData("s3ORDERDETAIL", "sDETPROG", cnstDESPATCHED, "SYSID=" & myItemID)
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error on Update of Item.", "Error", False, False)
+            Throw
         End Try
     End Sub
 
@@ -194,9 +202,9 @@ Partial Public Class frmDispNotes
     End Sub
 
     Private Sub DispatchInternalOrder(ByVal sOrdNo As String)
+        Dim myRS As New ADODB.Recordset
         Try
             Dim myGetSQL As String = "SELECT SYSID FROM s3ORDERS WHERE LINKORDER=" & sOrdNo
-            Dim myRS As New ADODB.Recordset
             Dim myLevel3 As Long = 0
             Dim bAutoDisp As Boolean = False
             ' Cursor type 1 (adOpenKeyset) is needed for RecordCount to return a real count rather
@@ -219,6 +227,9 @@ Partial Public Class frmDispNotes
             End If
             myRS.Close()
         Catch ex As Exception
+            cMsgBoxOK("Ok", "Error on Update of Linked Orders.", "Error", False, False)
+        Finally
+            If myRS.State <> ObjectStateEnum.adStateClosed Then myRS.Close()
         End Try
     End Sub
 
@@ -373,6 +384,10 @@ Partial Public Class frmDispNotes
             myrs.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error on Back Flush for Order.", "Error", False, False)
+        Finally
+            If rstLevels.State <> ObjectStateEnum.adStateClosed Then rstLevels.Close()
+            If rstSTK.State <> ObjectStateEnum.adStateClosed Then rstSTK.Close()
+            If myrs.State <> ObjectStateEnum.adStateClosed Then myrs.Close()
         End Try
 
     End Sub
@@ -404,6 +419,8 @@ Partial Public Class frmDispNotes
         pOpts.Visible = True
         myF.Controls.Add(myB)
         myF.ShowDialog()
+        myF.Controls.Remove(pOpts)
+        myF.Dispose()
     End Sub
 
     Private Sub myCloseKeyBtn_Click(ByVal sender As Object, ByVal e As EventArgs)
