@@ -86,12 +86,12 @@ Partial Public Class frmDispSched
 
     End Sub
     Private Sub PopScheduledRoutesLIST()
+        Dim myRecordset As New Recordset
+        Dim myRecordset2 As New Recordset
         Try
             Dim myCount, myCount2 As Short
             Dim mySDate As Date, myEDate As Date
             Dim myId As Long
-            Dim myRecordset As New Recordset
-            Dim myRecordset2 As New Recordset
             Dim mySQL As String
             Dim DOWSTRING, SCHEDSTRING, ROUTENAME As String
             Dim iTEM As ListViewItem
@@ -202,6 +202,8 @@ Partial Public Class frmDispSched
             myRecordset.Close()
 
         Catch Ex As Exception
+            If myRecordset2.State = ObjectStateEnum.adStateOpen Then myRecordset2.Close()
+            If myRecordset.State = ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("Ok", "There was an Error Populating the Scheduled Routes List.", "Error", False, False)
         End Try
     End Sub
@@ -303,10 +305,10 @@ Partial Public Class frmDispSched
             SQL2 &= "sWEEK,sBIWEEK,sMONTH,sQUARTER,sSIXMONTH,sANNUAL,sONEOFF)"
 
             ' Each piece ends with ',' so the next value stays inside quotes; the opening quote is
-            ' added after the day number. In the Format pattern, '/' becomes the current culture's
-            ' date separator.
-            SQLN2 = Format(dtpStartDate.Value, "MM/dd/yyyy") & "','"
-            SQLN2 &= Format(dtpEndDate.Value, "MM/dd/yyyy") & "','"
+            ' added after the day number. Dates are written as yyyyMMdd in the invariant culture,
+            ' which the server reads the same way under any date order.
+            SQLN2 = dtpStartDate.Value.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "','"
+            SQLN2 &= dtpEndDate.Value.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "','"
         End If
 
         If FLAG = False Then
@@ -427,8 +429,8 @@ Partial Public Class frmDispSched
                         mySchedRouteDate = GetSchedRouteDate(myCount)
                     End If
                     If rbBiWeekly.Checked = True Then
-                        ' myL2 steps once per pass of the date loop, cycling 1 to 4. Only the
-                        ' passes for myCount 1, 3, 5, 7 and so on keep their date.
+                        ' myL2 steps once per seven passes of the date loop, cycling 1 to 4. Only
+                        ' the passes in the second and fourth week of each four keep their date.
                         If myL2 = 2 Or myL2 = 4 Then
                             'ok bi weekly is week 2 or 4 in a row of 4
                             mySchedRouteDate = GetSchedRouteDate(myCount)
@@ -437,7 +439,7 @@ Partial Public Class frmDispSched
                             ' must compare against the same date.
                             mySchedRouteDate = CDate("01/01/9999")
                         End If
-                        myL2 += 1
+                        If (myCount + 1) Mod 7 = 0 Then myL2 += 1
                         If myL2 > 4 Then myL2 = 1
                     End If
                     If rbMonthly.Checked = True Then
@@ -452,13 +454,18 @@ Partial Public Class frmDispSched
                     If mySchedRouteDate <> CDate("01/01/9999") Then
                         'we have a winner
                         mySQL = "INSERT INTO s3DISPSCHEDULEDROUTES (SYSID,dROUTEID,dDATE) "
-                        mySQL = mySQL & "VALUES ("
+                        mySQL = mySQL & "SELECT "
 
                         mySQL = mySQL & GetNewSeed(myDad).ToString & ","
                         mySQL = mySQL & myPrimaryKey.ToString & ",'"
-                        mySQL = mySQL & Format(mySchedRouteDate, "MM/dd/yyyy") & "')"
+                        mySQL = mySQL & mySchedRouteDate.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' "
+                        ' A date an UPDATE has already put back from the temp table is not added again.
+                        mySQL = mySQL & "WHERE NOT EXISTS (SELECT 1 FROM s3DISPSCHEDULEDROUTES WHERE dROUTEID=? AND dDATE=?)"
 
                         myCmds.CommandText = mySQL
+                        myCmds.Parameters.Clear()
+                        myCmds.Parameters.AddWithValue("?", myPrimaryKey)
+                        myCmds.Parameters.AddWithValue("?", mySchedRouteDate.Date)
                         myCmds.Connection = myFRM.myOleConnection
                         myCmds.ExecuteScalar()
 
