@@ -52,6 +52,7 @@ Public Partial Class frmDispSched
         ' DayOfWeek gives Monday as 1, so a Wednesday (3) moves back two days to the Monday
         ' that begins the grid.
         i = DispSched.dStartDate.DayOfWeek
+        If i = 0 Then i = 7
         If (Not (i = 1)) Then
             tmpdate = tmpdate.AddDays(-(i - 1))
         End If
@@ -70,10 +71,10 @@ Public Partial Class frmDispSched
                 sSQLs += "s3DISPROUTESCHED ON s3DISPROUTESCHEDID.SYSID = s3DISPROUTESCHED.sROUTEID LEFT OUTER JOIN "
                 sSQLs += "s3DISPROUTES ON s3DISPROUTESCHEDID.sSCHEDID = s3DISPROUTES.SYSID RIGHT OUTER JOIN "
                 sSQLs += "s3DISPSCHEDULEDROUTES ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID "
-                ' The date is written into the SQL text as MM/dd/yyyy, so the database must
-                ' read it in that order. The offset e*7+f gives row e and column f, with
-                ' Monday as column 0.
-                sSQLs += "WHERE (s3DISPSCHEDULEDROUTES.dDATE = '" & Format(DispSched.dStartDate.AddDays(e * 7 + f), "MM/dd/yyyy") & "') "
+                ' The date is written into the SQL text as yyyyMMdd, which the database reads
+                ' the same way under any date order. The offset e*7+f gives row e and column f,
+                ' with Monday as column 0.
+                sSQLs += "WHERE (s3DISPSCHEDULEDROUTES.dDATE = '" & DispSched.dStartDate.AddDays(e * 7 + f).ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "') "
                 sSQLs += "AND s3DISPROUTES.rENABLED='True'"
                 ' A keyset cursor makes RecordCount return the real row count, and the loop
                 ' below depends on that count.
@@ -86,6 +87,7 @@ Public Partial Class frmDispSched
                         ' When more than one flag is true, the later test wins. The marker
                         ' therefore prefers one-off, then monthly, then bi-weekly, then
                         ' weekly.
+                        statement = ""
                         If tmp5.Fields("WEEK").Value = True Then statement = "(W)"
                         If tmp5.Fields("BIWEEK").Value = True Then statement = "(B)"
                         If tmp5.Fields("MONTH").Value = True Then statement = "(M)"
@@ -146,6 +148,7 @@ Public Partial Class frmDispSched
         ' Check start date here and push back to Monday
         tmpdate = DispSched.dStartDate
         i = DispSched.dStartDate.DayOfWeek
+        If i = 0 Then i = 7
         If (Not (i = 1)) Then
             tmpdate = tmpdate.AddDays(-(i - 1))
         End If
@@ -189,6 +192,13 @@ Public Partial Class frmDispSched
                     expand = ""
 
                     For c = 1 To tmp5.RecordCount
+                        myMonthMon = False
+                        myMonthTue = False
+                        myMonthWed = False
+                        myMonthThu = False
+                        myMonthFri = False
+                        myMonthSat = False
+                        myMonthSun = False
                         If tmp5.Fields("DAY").Value = f Then
                             If tmp5.Fields("WEEK").Value = True Then
                                 ' The range test includes both STARTDATE and ENDDATE. The day
@@ -202,10 +212,10 @@ Public Partial Class frmDispSched
 
                             If tmp5.Fields("BIWEEK").Value = True Then
                                 If (Me.DispSched.dStartDate.AddDays((e * 7) + f - 1) >= tmp5.Fields("STARTDATE").Value And Me.DispSched.dStartDate.AddDays((e * 7) + f - 1) <= tmp5.Fields("ENDDATE").Value) Then
-                                    ' Bi-weekly routes are shown only in the first and third
-                                    ' rows of the grid. The rows are counted from the grid's
-                                    ' start date, not from the route's own start date.
-                                    If e = 0 Or e = 2 Then
+                                    ' Bi-weekly routes are shown in alternate weeks, the second,
+                                    ' fourth and so on counted from the route's own start date,
+                                    ' the weeks SaveSched gives them.
+                                    If (DateDiff(DateInterval.Day, CDate(tmp5.Fields("STARTDATE").Value), Me.DispSched.dStartDate.AddDays((e * 7) + f - 1)) \ 7) Mod 2 = 1 Then
                                         dayentry = dayentry + str4 + tmp5.Fields("ROUTENAME").Value + "(B)" + str10
                                         expand = expand + tmp5.Fields("ROUTENAME").Value + "(B)" + "*"
                                     End If
@@ -216,8 +226,8 @@ Public Partial Class frmDispSched
 
                             If tmp5.Fields("MONTH").Value = True Then
                                 ' A monthly route is shown only on a day within the first
-                                ' seven days of its month. It is also shown once per weekday
-                                ' per month, because the first match sets that weekday's flag.
+                                ' seven days of its month. The weekday flags are cleared for
+                                ' every schedule row, so each monthly route is tested alone.
                                 ' With 3 March a Monday, it appears on 3 March and not on 10
                                 ' March.
                                 If (Me.DispSched.dStartDate.AddDays((e * 7) + f - 1) >= tmp5.Fields("STARTDATE").Value And Me.DispSched.dStartDate.AddDays((e * 7) + f - 1) <= tmp5.Fields("ENDDATE").Value) Then
