@@ -34,7 +34,7 @@ Partial Public Class frmDispSched
         " ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID" & _
         " RIGHT OUTER JOIN s3ORDERSCHEDROUTES" & _
         " ON s3DISPSCHEDULEDROUTES.SYSID = s3ORDERSCHEDROUTES.oSCHEDROUTEID" & _
-        " WHERE (s3ORDERSCHEDROUTES.oSCHEDROUTEID =" & lviewScheduledRoutes.SelectedItems(0).SubItems(0).Text & ")"
+        " WHERE (s3DISPROUTESCHEDID.SYSID =" & lviewScheduledRoutes.SelectedItems(0).SubItems(0).Text & ")"
 
         ' A keyset cursor is used because ADO reports RecordCount as -1 on a forward-only cursor,
         ' which would make the > 0 test always fail.
@@ -146,7 +146,7 @@ Partial Public Class frmDispSched
         "s3DISPSCHEDULEDROUTES ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID LEFT OUTER JOIN " & _
         "s3DISPROUTESCHED ON s3DISPROUTESCHEDID.SYSID = s3DISPROUTESCHED.sROUTEID "
 
-        S = S & "WHERE (s3DISPSCHEDULEDROUTES.dDATE='" & Format(Me.DispSched.dStartDate.AddDays(iBox - 1), "MM/dd/yyyy") & "')"
+        S = S & "WHERE (s3DISPSCHEDULEDROUTES.dDATE='" & Me.DispSched.dStartDate.AddDays(iBox - 1).ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "')"
 
         rs.Open(S, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
         If rs.RecordCount > 0 Then
@@ -157,7 +157,7 @@ Partial Public Class frmDispSched
 
             ' dDateSelected remembers the clicked day for btnDelRoutes_Click. It is cleared to
             ' Nothing when the day has no routes, and then the day delete does nothing.
-            dDateSelected = Format(Me.DispSched.dStartDate.AddDays(iBox - 1), "dd/MM/yyyy")
+            dDateSelected = Me.DispSched.dStartDate.AddDays(iBox - 1).Date
 
             For i = 1 To rs.RecordCount
 
@@ -421,7 +421,7 @@ Partial Public Class frmDispSched
             sSQL = "SELECT * FROM " & _
                    " s3ORDERSCHEDROUTES LEFT OUTER JOIN s3DISPSCHEDULEDROUTES" & _
                    " ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID" & _
-                   " WHERE dDATE='" & Format(dDateSelected, "MM/dd/yyyy") & "'"
+                   " WHERE dDATE='" & dDateSelected.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "'"
 
             rsODL.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
             If rsODL.RecordCount > 0 Then
@@ -442,7 +442,7 @@ Partial Public Class frmDispSched
                     ' Only the scheduled route rows for that date are removed. The route schedules
                     ' and vans stay in place.
                     sDelStr = "DELETE FROM s3DISPSCHEDULEDROUTES WHERE dDATE=?"
-                    myCmd.Parameters.AddWithValue("?", Format(dDateSelected, "MM/dd/yyyy"))
+                    myCmd.Parameters.AddWithValue("?", dDateSelected)
                     myCmd.CommandText = sDelStr
                     myCmd.Connection = myDad.myOleConnection
                     myCmd.ExecuteScalar()
@@ -510,7 +510,7 @@ Partial Public Class frmDispSched
                 dNewEndDate = dOldEndDate.AddDays(CDbl(Me.nUpExtend.Value * 7))
 
                 'NOW UPDATE THE DATES IN THE s3DISPROUTEDCHED table for the route
-                UpdateData("s3DISPROUTESCHED", "sENDDATE", "'" & Format(dNewEndDate, "MM/dd/yyyy") & "'", "sROUTEID=" & Me.lblRouteID.Text)
+                UpdateData("s3DISPROUTESCHED", "sENDDATE", "'" & dNewEndDate.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "'", "sROUTEID=" & Me.lblRouteID.Text)
                 'NOW ADD THE ROUTE DATES TO THE CALENDAR FROM THE LAST END DATE UNTIL THE NEW END DATE
                 AddDaysToRoute(ReturnRouteType(Me.lblRouteID.Text), dOldEndDate, dNewEndDate)
                 PopScheduledRoutesLIST()
@@ -581,10 +581,11 @@ Partial Public Class frmDispSched
 
         Dim lUID As Long
 
-        ' Offsets are counted from the old end date and run from 0 to iDays + 1. Extending by 2
-        ' weeks gives iDays = 14, so offsets 0 through 15 are checked. iLoop is a Short, so the
+        ' Offsets are counted from the old end date and run from 0 to iDays. Extending by 2
+        ' weeks gives iDays = 14, so offsets 0 through 14 are checked; offset 0 is the old end
+        ' date, which already exists, so nothing is inserted for it. iLoop is a Short, so the
         ' span must stay below 32767 days.
-        For iLoop = 0 To iDays + 1
+        For iLoop = 0 To iDays
 
             ' A one-off route is handled the same as a weekly one here. The Extend menu item
             ' refuses one-off routes, so this point is not reached for them from that menu.
@@ -596,16 +597,16 @@ Partial Public Class frmDispSched
             End If
 
             If sRouteType = "BIWEEKLY" Then
-                ' iCnt advances once per day offset and cycles 1, 2, 3, 4, so only offsets 1, 3, 5
-                ' and so on are candidates. Whether a candidate is kept still depends on its
-                ' weekday.
+                ' iCnt advances once per seven day offsets and cycles 1, 2, 3, 4, so only the
+                ' offsets in the second and fourth week of each four are candidates. Whether a
+                ' candidate is kept still depends on its weekday.
                 If iCnt = 2 Or iCnt = 4 Then
                     dNewDate = GetSchedRouteDateExtend(iLoop, myOrigEndDate)
                 Else
                     dNewDate = "01/01/9999"
 
                 End If
-                iCnt = iCnt + 1
+                If (iLoop + 1) Mod 7 = 0 Then iCnt = iCnt + 1
                 If iCnt > 4 Then
                     iCnt = 1
                 End If
@@ -619,7 +620,7 @@ Partial Public Class frmDispSched
                 End If
             End If
             'ANY INVALID DATES WILL BE 01/01/9999
-            If dNewDate <> "01/01/9999" Then
+            If iLoop > 0 And dNewDate <> "01/01/9999" Then
                 sSQL = "INSERT INTO s3DISPSCHEDULEDROUTES (SYSID,dROUTEID,dDATE) "
                 sSQL = sSQL & "VALUES (?,?,?)"
                 ' Each inserted row draws a fresh SYSID from GetNewSeed.
@@ -631,9 +632,8 @@ Partial Public Class frmDispSched
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", lUID)
                 myCommand.Parameters.AddWithValue("?", Me.lblRouteID.Text)
-                ' Dates are written as MM/dd/yyyy text, the same form the day lookup and the day
-                ' delete use to match dDATE.
-                myCommand.Parameters.AddWithValue("?", Format(dNewDate, "MM/dd/yyyy"))
+                ' The date is passed as a Date, so no text form has to match the server's date order.
+                myCommand.Parameters.AddWithValue("?", dNewDate.Date)
                 myCommand.CommandText = sSQL
                 myCommand.Connection = myDad.myOleConnection
                 myCommand.ExecuteScalar()
