@@ -380,6 +380,7 @@ Public Class frmDispTypes
 
     Private Sub btnUseCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUseCode.Click
 
+        If GridViewCodes.FocusedRowHandle < 0 Then Exit Sub
         txtProdCode.Text = GridViewCodes.GetRowCellValue(GridViewCodes.FocusedRowHandle, "Code")
         lblSTOCKID.Text = GridViewCodes.GetRowCellValue(GridViewCodes.FocusedRowHandle, "ID")
         lblRANGEID.Text = GridViewCodes.GetRowCellValue(GridViewCodes.FocusedRowHandle, "RANGEID")
@@ -408,7 +409,7 @@ Public Class frmDispTypes
     Private Sub ShowDetails()
 
         Dim sSQL As String
-        Dim rs As ADODB.Recordset
+        Dim rs As ADODB.Recordset = Nothing
 
         If GridViewDispTypes.FocusedRowHandle >= 0 Then
 
@@ -439,10 +440,10 @@ Public Class frmDispTypes
                     txtName.Focus()
                 End If
 
-                rs.Close()
-
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Error showing the dispatch type details.", "Error", False, False)
+            Finally
+                If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             End Try
 
         End If
@@ -470,6 +471,7 @@ Public Class frmDispTypes
         ' afterwards. It restores the position, not the record; because the list is sorted by
         ' name, a renamed record may move.
         i = GridViewDispTypes.FocusedRowHandle
+        If i < 0 Then Exit Sub
 
         If DetailError(True) = False Then
             sSQL = "UPDATE agDISPATCHTYPES SET "
