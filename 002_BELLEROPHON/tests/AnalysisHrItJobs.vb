@@ -498,15 +498,18 @@ Public Class AnalysisHrItJobs
         Assert.Contains("COMMERCIAL", divisions)
     End Sub
 
-    ' Geographical Analysis opens its screen, which holds nothing more (frmMapAnal has no controls).
+    ' Geographical Analysis opens its screen, which holds nothing more (frmMapAnal has no controls);
+    ' its tab closed (a double-click on it), the link opens it again.
     <Fact>
     Public Sub GeographicalAnalysisOpens()
-        ' (the program keeps this tab for the session: once closed it does not open again)
         Dim page = s.OpenBehindGate("Analysis", "Geographical Analysis")
         Assert.Equal("Geographical Analysis", page.Text)
         Dim f = Session.Find(Of frmMapAnal)(page)
         Assert.NotNull(f)
         Assert.Same(s.Main, f.myDad)
+        s.Main.xtcMain.SelectedTabPage = page
+        Assert.Empty(s.Saying(Sub() Invoke(s.Main.xtcMain, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Equal("Geographical Analysis", s.OpenBehindGate("Analysis", "Geographical Analysis").Text)
     End Sub
 
     ' Staff/Users on a new database lists the first user with no message, as that screen writes a

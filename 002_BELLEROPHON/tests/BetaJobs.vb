@@ -207,6 +207,9 @@ Public Class BetaJobs
         InGroupOf(s.Main.nbiDispTypes)
         Dim f = Place(New frmDispTypes With {.myDad = s.Main, .myMum = s.Main, .MainForm = s.Main}, s.Main.xtcMain, "Dispatch Types", Sub(x) x.FormStart())
         s.Main.bDispTypes = True
+        ' (Update before any type is listed: nothing to update)
+        f.txtName.Text = "Small" : f.txtDesc.Text = "Small parcel" : f.txtCode.Text = "SP"
+        Assert.Empty(s.Clicking(f.btnUpdate))
         For Each t In {({"Small", "Small parcel", "SP", "2"}), ({"Large", "Large parcel", "LP", "20"})}
             f.txtName.Text = t(0) : f.txtDesc.Text = t(1) : f.txtCode.Text = t(2)
             f.seMaxWeight.Value = CDec(t(3)) : f.seX.Value = 30 : f.seY.Value = 20 : f.seZ.Value = 10 : f.sePrice.Value = 4.5D

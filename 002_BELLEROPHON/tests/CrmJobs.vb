@@ -110,7 +110,8 @@ Public Class CrmJobs
         Assert.Equal(0, CInt(s.Sql("SELECT COUNT(*) AS n FROM s3CUSTOMER WHERE NAME = ?", "Second Co").Fields("n").Value))
     End Sub
 
-    ' The discounts page is shut for End User customers and open for the others.
+    ' The discounts page is shut for End User customers and open for the others; a discount added
+    ' there takes a range on Update.
     <Fact>
     Public Sub CustomerDiscountsAreForTradeCustomersOnly()
         Dim f = NewCustomer("Home Owner", "End User")
@@ -126,6 +127,21 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() f.btnAddDisc.PerformClick())
         Assert.Equal(1, f.lviewDiscounts.Items.Count)
         Assert.Equal(10.0, CDbl(s.Sql("SELECT cDISCOUNT FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)).Fields("cDISCOUNT").Value))
+        ' (a range, as Stock & M.R.P > Ranges adds it)
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh("Stock & M.R.P", "Ranges"))
+        r.txtRangeName.Text = "Shaker"
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Clicking(r.btAddRange))
+        ' The discount, double-clicked, is given the range picked from the list; Update, Yes, saves it.
+        Session.Reveal(f.lviewDiscounts)
+        f.lviewDiscounts.Items(0).Selected = True
+        Session.Invoke(f.lviewDiscounts, "OnDoubleClick", EventArgs.Empty)
+        f.chkboxRange.Checked = True
+        DropDown(f.cboxRange)
+        f.cboxRange.SelectedItem = "Shaker"
+        Assert.Equal({"Update This Discount To The Customer?"}, s.Clicking(f.btnUpdateDisc))
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Shaker"), s.Scalar("SELECT cRANGETYPE FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID = ?", CInt(f.lblSYSID.Text)))
     End Sub
 
     ' Assign Role on the customer (its Roles page): the Account Manager role, to the System
@@ -285,11 +301,22 @@ Public Class CrmJobs
         f.GridView1.FocusedRowHandle = 0
         s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdEvents.Controls(0), {EventArgs.Empty}))
         Assert.Equal({"NewTrades3CUSTOMER", "Trade"}, {f.txtTrigName.Text, f.cbType.Text})
+        ' (Update with the event's name left empty is refused, and the event stays as it was)
+        f.txtEventName.Text = ""
+        Assert.Equal({"You haven't entered a name for the event."}, s.Saying(Sub() f.SimpleButton5.PerformClick()))
+        Assert.Equal(first, eventId())
+        f.txtEventName.Text = "New trade customer"
         f.cbType.SelectedItem = "End User"
         Assert.Empty(s.Saying(Sub() f.SimpleButton5.PerformClick()))
         Assert.StartsWith("The trigger NEWENDUSERS3CUSTOMER has now been created.", f.LabelControl13.Text)
         Assert.True(actions(NewCustomer("Trade Two", "Trade")).EOF)
         Assert.Equal(eventId(), CInt(actions(NewCustomer("Home Two", "End User")).Fields(0).Value))
+        ' (a task search that leaves the event's task out of the list, then the event picked again)
+        f.TextEdit5.Text = "zzz"
+        Assert.Equal({"There are no tasks setup for that task type"}, s.Saying(Sub() Session.Click(f.SimpleButton2)))
+        f.GridView1.FocusedRowHandle = 0
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdEvents.Controls(0), {EventArgs.Empty}))
+        Assert.Equal("NewEndUsers3CUSTOMER", f.txtTrigName.Text)
     End Sub
 
     ' Campaigns is a beta screen: the program opens it only for three server names of its own.

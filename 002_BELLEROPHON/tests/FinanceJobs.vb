@@ -207,6 +207,43 @@ Public Class FinanceJobs
         f.txtRouteName.Text = "North"
         s.Boxes.Run(Sub() f.btnSaveRoute.PerformClick())
         Assert.Equal("The Route Name you are trying to add already exists.", s.Boxes.Said.Last())
+        ' A town whose post codes carry no grid reference gives no way point (none at the last point's
+        ' place).
+        s.Sql("INSERT INTO s3UKPOST (PCD, TWN) VALUES (?, ?)", "ZE9 9ZZ", "Nowhere")
+        Dim k = f.lviewWayPoints.Items.Count
+        f.txtWayCity.Text = "Nowhere"
+        f.txtWayPointDist.Text = "10"
+        s.Boxes.Run(Sub() f.btnAddPoint.PerformClick())
+        Assert.Equal("The City/Town you are trying to Add as a Way Point does not exist. Please check and re-enter.", s.Boxes.Said.Last())
+        Assert.Equal(k, f.lviewWayPoints.Items.Count)
+        f.txtWayCity.Text = ""
+    End Sub
+
+    ' Manage Routes > Add Van: a van saved with the outlet Showroom (EnterStock's) is loaded again
+    ' (double-click); after New Van (confirmed) a second van keyed with no outlet is saved with none.
+    <Fact>
+    Public Sub AddVanSavesANewVanWithoutTheLoadedVansOutlet()
+        EnterStock()
+        Dim m = Session.Find(Of frmDispManageRoutes)(s.OpenFresh("Dispatch", "Manage Routes"))
+        s.Boxes.Run(Sub() m.bbiAddVan.PerformClick())
+        Dim v = Session.Find(Of frmDispAddVan)(m.xtcManageRoutes.SelectedTabPage)
+        Dim key = Sub(van As String)
+                      v.txtVanName.Text = van
+                      v.cboxVanSize.SelectedIndex = -1
+                      v.cboxVanSize.SelectedIndex = 0
+                      v.txtVanDistance.Text = "100"
+                      v.txtVanCapacity.Text = "100"
+                  End Sub
+        key("Transit")
+        v.cbOutlet.SelectedItem = "Showroom"
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        v.lviewVans.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "Transit").Selected = True
+        s.Boxes.Run(Sub() Session.Invoke(v.lviewVans, "OnDoubleClick", EventArgs.Empty))
+        Assert.Equal("Showroom", v.cbOutlet.Text)
+        s.Boxes.Run(Sub() v.btnNewVan.PerformClick())
+        key("Sprinter")
+        s.Boxes.Run(Sub() v.btnSaveVan.PerformClick())
+        Assert.Equal({outlet, "-1"}, {"Transit", "Sprinter"}.Select(Function(n) s.Scalar("SELECT vOUTLET FROM s3DISPVANS WHERE vNAME = ?", n)))
     End Sub
 
     ' Sales Orders > New Order lists the customer's live order of the last days (keyed and made live
@@ -441,6 +478,20 @@ Public Class FinanceJobs
         Assert.DoesNotContain("SO" & ord, f.lviewOrders.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
         Assert.Equal(day, CDate(s.Sql("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord).Fields(0).Value))
         Assert.Equal(route.Text, CStr(s.Sql("SELECT oSCHEDROUTEID FROM s3ORDERSCHEDROUTES WHERE oORDERID = ?", ord).Fields(0).Value))
+        ' Route Schedules keeps the route's schedule now an order is on it: Delete is refused; Update
+        ' (the schedule double-clicked, confirmed) keeps its runs and the order's run on its day.
+        Const Runs = "SELECT COUNT(*) FROM s3DISPSCHEDULEDROUTES d JOIN s3DISPROUTESCHEDID i ON i.SYSID = d.dROUTEID JOIN s3DISPROUTES r ON r.SYSID = i.sSCHEDID WHERE r.rROUTENAME = ?"
+        Dim before = s.Scalar(Runs, "Granite")
+        Dim sc = Session.Find(Of frmDispSched)(s.OpenBehindGate("Dispatch", "Route Schedules"))
+        n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() sc.btnRefreshSchedRoutes.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() sc.lviewScheduledRoutes.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = "Granite").Selected = True)
+        s.Boxes.Run(Sub() sc.btnDeleteSched.PerformClick())
+        s.Boxes.Run(Sub() Session.Invoke(sc.lviewScheduledRoutes, "OnDoubleClick", EventArgs.Empty))
+        s.Boxes.Run(Sub() sc.btnUpdateSched.PerformClick())
+        Assert.Equal({"You cannot Delete this Route Schedule as Orders have been Assigned to it.", "Update this Route Schedule?", "The Route Schedule has been Updated."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(before, s.Scalar(Runs, "Granite"))
+        Assert.Equal(day, CDate(s.Sql("SELECT dDATE FROM s3DISPSCHEDULEDROUTES WHERE SYSID = ?", route.Text).Fields(0).Value))
     End Sub
 
     ' The week of the route of the session on Deliveries/To Follows and Collection Notes (its Forward
@@ -521,10 +572,12 @@ Public Class FinanceJobs
         Assert.Contains("{s3ORDERS.SYSID} = " & ord & " ", IO.File.ReadAllText(pdf))
     End Sub
     ' Factory Order Line Collation: its maintenance page lists the product types for box types;
-    ' the order found by its number shows its two lines ready to box.
+    ' the order found by its number shows its two lines ready to box; Create Box boxes the order
+    ' typed in, and a line taken out of its box is back to assembled.
     <Fact>
     Public Sub FactoryOrderLineCollationShowsAnOrdersLines()
         Dim ord = LiveOrder("Glen Barns", "Kitchen 9", "Packed")
+        Dim cole = SharedOrder()
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmBoxColl)(s.OpenBehindGate("Dispatch", "Factory Order Line Collation"))
         s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
@@ -535,6 +588,27 @@ Public Class FinanceJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.Equal("Items for the Order SO" & ord, f.GroupControl2.Text)
         Assert.Equal({"BASE600", "WALL500"}, Enumerable.Range(0, f.GridViewItems.RowCount).Select(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code"))).OrderBy(Function(c) c))
+        ' A box type for Cabinets (Box Maintenance). With another order found and then this one
+        ' typed in (no Enter), Create Box puts a box on the typed order; a line packed into it
+        ' (ticked, Update) and taken out again (ticked, Remove Items, Yes) is back to assembled.
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
+        f.txtNewBoxTypeName.Text = "Carton"
+        f.GridViewProdTypes.SetRowCellValue(Enumerable.Range(0, f.GridViewProdTypes.RowCount).Single(Function(i) CStr(f.GridViewProdTypes.GetRowCellValue(i, "Type Desc")) = "Cabinets"), "Include", True)
+        Assert.Empty(s.Saying(Sub() f.btnCreateNewBoxType.PerformClick()))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxItems)
+        f.txtFindOrder.Text = cole.ToString()
+        s.Boxes.Run(Sub() f.txtFindOrder.Controls.OfType(Of Button)().First().PerformClick())
+        f.txtFindOrder.Text = ord.ToString()
+        Assert.Empty(s.Saying(Sub() f.btnCreateBox.PerformClick()))
+        Assert.Equal({"1", "0"}, {s.Scalar("SELECT COUNT(*) FROM s3FOCOLL WHERE ORDERID = ?", ord), s.Scalar("SELECT COUNT(*) FROM s3FOCOLL WHERE ORDERID = ?", cole)})
+        Dim line = Enumerable.Range(0, f.GridViewItems.RowCount).Single(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code")) = "BASE600")
+        Dim lineId = f.GridViewItems.GetRowCellValue(line, "ID")
+        f.GridViewItems.SetRowCellValue(line, "Tick", True)
+        Assert.Empty(s.Saying(Sub() f.btnUpdate.PerformClick()))
+        Assert.Equal(s3GBCode.cnstPACKED, s.Scalar("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", lineId))
+        f.GridViewBoxItems.SetRowCellValue(0, "Tick", True)
+        Assert.Equal({"Are you sure? This will take the itmes out of the box."}, s.Saying(Sub() f.btnRemoveItems.PerformClick()))
+        Assert.Equal(s3GBCode.cnstASSEMBLED, s.Scalar("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", lineId))
     End Sub
     ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
     ' message; Suppliers shows the first supplier with the document stored for it. (PO Collation is

@@ -224,6 +224,10 @@ Public Class HelpdeskJobs
         jobs.comboboxPriority.SelectedItem = "HIGH"
         jobs.txtJobDesc.Text = "Printer jammed"
         jobs.memoNotes.Text = "Paper stuck in tray 2"
+        ' (a reminder ticked with no date is refused, then unticked)
+        jobs.chkRemind.Checked = True
+        Assert.Equal({"The 'Remind Date' is not filled in. Please check."}, s.Saying(Sub() cs.barbttnNew.PerformClick()))
+        jobs.chkRemind.Checked = False
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal("New", cs.barbttnNew.Caption)
@@ -320,6 +324,7 @@ Public Class HelpdeskJobs
     Public Sub HelpDeskAssignsMovesOnAndClosesACustomersJob()
         Dim bob = SecondUser()
         Dim bolt = NewCustomer("Bolt Ltd", "2 Mill Rd")
+        Dim anvil = NewCustomer("Anvil Ltd", "3 Forge Ln")
         Dim page = OpenFresh("Help Desk", "Help Desk")
         Dim cs = Session.Find(Of frmCustServ)(page)
         Dim jobs = Session.Find(Of frmCustServJobs)(page)
@@ -349,6 +354,11 @@ Public Class HelpdeskJobs
         jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
         s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
         Assert.Equal("Save Changes", cs.barbttnNew.Caption)
+        ' (while it is edited the other pages stay shut: a click on the Scheduler's tab leaves the job
+        ' showing, and Save Changes saves it)
+        Dim schedTab = Session.Find(Of ToolStrip)(cs.tbMain).Items.Cast(Of ToolStripItem)().Single(Function(t) t.Text = cs.tpSched.Text)
+        If schedTab.Enabled Then s.Boxes.Run(Sub() schedTab.PerformClick())
+        Assert.Same(cs.tpJobs, cs.tbMain.SelectedTabPage)
         jobs.comboboxAssigned.SelectedItem = "Bob Brown"
         jobs.comboboxStatus.SelectedItem = "BEING ACTIONED"
         n = s.Boxes.Said.Count
@@ -361,12 +371,14 @@ Public Class HelpdeskJobs
         Assert.Equal("BEING ACTIONED", CStr(s.Sql("SELECT sSTATUS FROM agHELPDESKSTATUS WHERE SYSHELPDESKSTATUS = ?", CStr(saved("iSTATUS"))).Fields("sSTATUS").Value))
         Assert.Contains("Changed the ASSIGNED TO from SYSTEM ADMINISTRATOR to Bob Brown", CStr(saved("sNOTES")), StringComparison.OrdinalIgnoreCase)
 
-        ' close it
+        ' close it, for the customer it turned out to be
         jobs.gridviewJobs.FocusedRowHandle = JobRow(jobs, "Boiler leaking")
         s.Boxes.Run(Sub() cs.barbttnUpdate.PerformClick())
+        jobs.lookupNo.EditValue = anvil
         jobs.comboboxStatus.SelectedItem = "COMPLETED"
         s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
         Assert.Equal(Today, CDate(saved("DCLOSEDATE")).Date)
+        Assert.Equal({"Customer", CStr(anvil)}, {CStr(saved("sREQTYPE")), CStr(saved("iREQUESTFROM"))})
         Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
     End Sub
 
@@ -451,6 +463,32 @@ Public Class HelpdeskJobs
         s.Boxes.Run(Sub() cs2.barbttnNew.PerformClick())
         Dim after = counts()
         Assert.Equal({1, 2, 1, 1, 0}, Enumerable.Range(0, cols.Length).Select(Function(i) after(i) - before(i)))
+    End Sub
+
+    ' Help Desk's Maintenance page: a job status added (Add Status, its name, Update, Confirm) is
+    ' saved once however often Update is pressed; on SLA Targets, with no type to set them for,
+    ' Save and Cancel leave the six days unsaved.
+    <Fact>
+    Public Sub HelpDeskMaintenanceSavesAJobStatusOnce()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+        Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+        s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tPageJobStatus)
+        s.Boxes.Run(Sub() Session.Click(maint.btnAddStatus))
+        maint.grdViewJobStatus.SetRowCellValue(maint.grdViewJobStatus.RowCount - 1, "Status", "ON HOLD")
+        Assert.Equal({"Confirm you want to save to your changes?"}, s.Saying(Sub() Session.Click(maint.btnUpdateStatus)))
+        Assert.Equal({"Confirm you want to save to your changes?"}, s.Saying(Sub() Session.Click(maint.btnUpdateStatus)))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agHELPDESKSTATUS WHERE sSTATUS = ?", "ON HOLD"))
+
+        s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tpageSLA)
+        Assert.Equal(0, maint.GVsubTypes.RowCount)
+        For Each box In {maint.txtVlow, maint.txtLow, maint.txtMed, maint.txtHigh, maint.txtVhigh, maint.txtUrgent}
+            box.Text = "2"
+        Next
+        Assert.Empty(s.Saying(Sub() Session.Click(maint.BtnSaveDays)))
+        Assert.Empty(s.Saying(Sub() Session.Click(maint.BtnCancelDays)))
+        Assert.Equal("", maint.txtVlow.Text)
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agHELPDESKMAINTENANCE WHERE iURGENT IS NOT NULL"))
     End Sub
 
     ' Help Desk's other pages (Scheduler, Management, Maintenance, Summary) open without an error.

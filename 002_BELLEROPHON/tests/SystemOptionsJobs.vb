@@ -570,7 +570,7 @@ Public Class SystemOptionsJobs
         Dim buttons = s.Main.ribsMain.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)().Select(Function(l) l.Item).OfType(Of DevExpress.XtraBars.BarButtonItem)().ToList()
         Dim sys = buttons.Single(Function(b) b.Id = 910001)
         Dim user = buttons.Single(Function(b) b.Id = 910002)
-        Assert.Equal("System Alerts: Backup finished...", sys.Caption)
+        Assert.Equal("System Alerts: Backup finished", sys.Caption)
         For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "My System Alerts").ToList()
             p.Dispose()
         Next
@@ -663,6 +663,39 @@ Public Class SystemOptionsCrmJobs
         roles.comboEscStaff.SelectedItem = "System Administrator"
         roles.comboType.SelectedItem = "Customer"
         s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+    End Sub
+
+    ' Staff/Users' Customer Roles page: the System Administrator, given a second role (Surveyor) on the
+    ' Job Roles page beside Sales Lead, has the two listed; Remove on the Surveyor row removes that
+    ' role only.
+    <Fact>
+    Public Sub CustomerRolesRemovesOneRoleOfAMember()
+        EnterJobRole()
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Surveyor"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 2)
+        Dim r = Session.Find(Of frmCustRole)(staff.xtcStaffNew.TabPages(2))
+        r.gridviewStaffAll.FocusedRowHandle = Enumerable.Range(0, r.gridviewStaffAll.RowCount).Single(Function(i) CStr(r.gridviewStaffAll.GetRowCellValue(i, "Name")) = "System Administrator")
+        Dim held = Function() Enumerable.Range(0, r.gridViewRolesAssigned.RowCount).Select(Function(i) CStr(r.gridViewRolesAssigned.GetRowCellValue(i, "Job Role"))).OrderBy(Function(x) x).ToList()
+        Assert.Equal({"Sales Lead", "Surveyor"}, held())
+        r.gridViewRolesAssigned.FocusedRowHandle = Enumerable.Range(0, r.gridViewRolesAssigned.RowCount).Single(Function(i) CStr(r.gridViewRolesAssigned.GetRowCellValue(i, "Job Role")) = "Surveyor")
+        s.Boxes.Run(Sub() Session.Click(r.bttnRemoveRole))
+        Assert.Equal({"Sales Lead"}, held())
+        Dim stored = s.Sql("SELECT j.sJobRole FROM agCUSTSTAFFDEFAULT d JOIN agJOBROLES j ON j.sysJobRoles = d.iROLEID JOIN s3STAFF t ON t.SYSID = d.STAFFID WHERE t.FORENAME = ? AND t.SURNAME = ?", "System", "Administrator")
+        Assert.Equal("Sales Lead", CStr(stored.Fields(0).Value))
+        stored.MoveNext()
+        Assert.True(stored.EOF)
     End Sub
 
     ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
