@@ -136,7 +136,7 @@ Public Class frmDispViewOrdersOnRoutes
     End Sub
 
     Private Sub ResetMap()
-        pbMap.Top = pMap.Top
+        pbMap.Top = pMap.Top - VScrollBar1.Value
         pbMap.Left = pMap.Left - HScrollBar1.Value
         ' The picture box is sized to the image before the scroll ranges are worked out, because
         ' those ranges are based on pbMap's size.
@@ -186,11 +186,17 @@ Public Class frmDispViewOrdersOnRoutes
               " s3DISPROUTESWAYPOINTS ON s3DISPROUTES.SYSID = s3DISPROUTESWAYPOINTS.rROUTEID " & _
               " WHERE     (s3DISPROUTES.rROUTENAME = '" & Replace(myRouteName, "'", "''") & "')"
         myRoutes.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
-        myRoutes.MoveFirst()
-        Do While myRoutes.EOF = False
-            GetFromNE(CType(myRoutes.Fields("rWAYREFE").Value.ToString, Int32), CType(myRoutes.Fields("rWAYREFN").Value.ToString, Int32), CType(myRoutes.Fields("rWAYDIST").Value, Int32), RouteColor)
-            myRoutes.MoveNext()
-        Loop
+        Try
+            myRoutes.MoveFirst()
+            Do While myRoutes.EOF = False
+                If Not IsDBNull(myRoutes.Fields("SYSID").Value) Then
+                    GetFromNE(CType(myRoutes.Fields("rWAYREFE").Value.ToString, Int32), CType(myRoutes.Fields("rWAYREFN").Value.ToString, Int32), CType(myRoutes.Fields("rWAYDIST").Value, Int32), RouteColor)
+                End If
+                myRoutes.MoveNext()
+            Loop
+        Finally
+            myRoutes.Close()
+        End Try
         ' Zeroing x1 stops the next checked route's first waypoint being joined to this route's
         ' last one.
         x1 = 0
@@ -238,6 +244,7 @@ Public Class frmDispViewOrdersOnRoutes
                 Catch ex As Exception
                     txtErrors.Text = txtErrors.Text & "Assigned Orders Error: Couldn't show location for Order SO" & rsTemp.Fields("ORDERNO").Value.ToString & vbCrLf
                 End Try
+                rsDETAIL.Close()
                 rsTemp.MoveNext()
                 mycounter += 1
             Loop
@@ -357,12 +364,18 @@ Public Class frmDispViewOrdersOnRoutes
         End If
         gr.DrawEllipse(aPen, x3, y3, radmet, radmet)
         gr.FillEllipse(hbrush, x3, y3, radmet, radmet)
+        gr.Dispose()
+        aPen.Dispose()
+        cPen.Dispose()
+        hbrush.Dispose()
         x1 = x2
         y1 = y2
         ' pbMap_Paint draws bmp2, not pbMap.Image, so both are moved to the new bitmap together;
         ' setting only one would paint a stale picture.
+        Dim oldImg As Image = pbMap.Image
         pbMap.Image = bmp
         bmp2 = bmp
+        If oldImg IsNot pbDetailMap.Image AndAlso oldImg IsNot pbPlainMap.Image Then oldImg.Dispose()
 
         pbMap.Refresh()
     End Sub
@@ -396,6 +409,8 @@ Public Class frmDispViewOrdersOnRoutes
         ' ImageList1 keeps the default 16×16 image size, so taking off 8 centres the icon on the
         ' point.
         gr.DrawImage(Bm, x2 - 8, y2 - 8)
+        gr.Dispose()
+        aPen.Dispose()
         ' The hidden TextBox2 and TextBox3 hold the last east and north values. A zero in either
         ' means not found, so the view is not scrolled.
         If Not (TextBox2.Text = 0) And Not (TextBox3.Text = 0) Then
@@ -419,8 +434,10 @@ Public Class frmDispViewOrdersOnRoutes
             End Try
         End If
 
+        Dim oldImg As Image = pbMap.Image
         pbMap.Image = bmp
         bmp2 = bmp
+        If oldImg IsNot pbDetailMap.Image AndAlso oldImg IsNot pbPlainMap.Image Then oldImg.Dispose()
     End Sub
     Public Structure NorthEast
         Dim North As Int32
@@ -442,7 +459,7 @@ Public Class frmDispViewOrdersOnRoutes
         rsPostCode.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         ' With no matching row the default structure is returned, with North and East both 0.
         ' Callers treat 0 and 0 as not found.
-        If rsPostCode.RecordCount < 1 Then Exit Function
+        If rsPostCode.RecordCount < 1 Then rsPostCode.Close() : Exit Function
         Try
             myNorthEast.North = CInt(rsPostCode.Fields("GRN").Value)
             myNorthEast.East = CInt(rsPostCode.Fields("GRE").Value)
@@ -566,6 +583,10 @@ Public Class frmDispViewOrdersOnRoutes
                         mySecFound = True
                     End If
                 Loop Until mySecFound = True Or rsExists.EOF = True
+                If mySecFound = False Then
+                    rsExists.Close()
+                    Return tempComp
+                End If
                 tempComp = "OK"
                 SearchStr &= FixNull(rsExists.Fields("STR").Value) & ", "
                 SearchStr &= FixNull(rsExists.Fields("DLO").Value) & ", "
