@@ -107,7 +107,7 @@ Public Class frmDispViewRoutes
         pbMap.Top = pMap.Top - (VScrollBar1.Value)
     End Sub
     Private Sub ResetMap()
-        pbMap.Top = pMap.Top
+        pbMap.Top = pMap.Top - (VScrollBar1.Value)
         pbMap.Left = pMap.Left - (HScrollBar1.Value)
         pbMap.Height = pbMap.Image.Height
         pbMap.Width = pbMap.Image.Width
@@ -152,9 +152,12 @@ Public Class frmDispViewRoutes
         rs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         rs.MoveFirst()
         While Not rs.EOF
-            GetFromNE(CInt(rs.Fields("rWAYREFE").Value.ToString), CInt(rs.Fields("rWAYREFN").Value.ToString), rs.Fields("rWAYDIST").Value, RouteColor)
+            If Not rs.Fields("rWAYREFE").Value Is DBNull.Value Then
+                GetFromNE(CInt(rs.Fields("rWAYREFE").Value.ToString), CInt(rs.Fields("rWAYREFN").Value.ToString), rs.Fields("rWAYDIST").Value, RouteColor)
+            End If
             rs.MoveNext()
         End While
+        rs.Close()
         ' drawPoint2 only joins a waypoint to the previous one while x1 is above zero, so zeroing
         ' it here stops the next route being joined to the last waypoint of this one.
         x1 = 0
@@ -213,12 +216,18 @@ Public Class frmDispViewRoutes
         End If
         gr.DrawEllipse(myPin, myP.X, myP.Y, adjDiam, adjDiam)
         gr.FillEllipse(hatchB, myP.X, myP.Y, adjDiam, adjDiam)
+        gr.Dispose()
+        myPin.Dispose()
+        lPen.Dispose()
+        hatchB.Dispose()
         x1 = x2
         y1 = y2
+        Dim oldImage As System.Drawing.Image = pbMap.Image
         pbMap.Image = bob
         ' bmp2 must follow pbMap.Image, because the Paint handler draws bmp2 over the picture box.
         bmp2 = bob
         pbMap.Refresh()
+        If oldImage IsNot pbDetailMap.Image AndAlso oldImage IsNot pbPlainMap.Image AndAlso oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Sub DrawPoint(ByVal sNAME As String)
         Dim myPin As System.Drawing.Pen = New System.Drawing.Pen(System.Drawing.Color.Black, 10)
@@ -263,6 +272,7 @@ Public Class frmDispViewRoutes
         bob = New Bitmap(pbMap.Image)
         gr = Drawing.Graphics.FromImage(bob)
         gr.DrawImage(ImA, x2 - 8, y2 - 8)
+        gr.Dispose()
         ' Scrolls to the point only when both grid values are non-zero, since 0,0 is what a failed
         ' lookup leaves.
         If CDbl(TextBox2.Text) <> 0 And CDbl(TextBox3.Text) <> 0 Then
@@ -283,8 +293,10 @@ Public Class frmDispViewRoutes
             Catch ex As Exception
             End Try
         End If
+        Dim oldImage As System.Drawing.Image = pbMap.Image
         pbMap.Image = bob
         bmp2 = bob
+        If oldImage IsNot pbDetailMap.Image AndAlso oldImage IsNot pbPlainMap.Image AndAlso oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Function GetNorthEast(ByVal sPostCode As String) As NorthEast
         Dim sTR As String = ""
@@ -313,8 +325,8 @@ Public Class frmDispViewRoutes
                 ne.North = 0
                 ne.East = 0
             End Try
-            rs.Close()
         End If
+        rs.Close()
         Return ne
     End Function
     Private Sub btnCentre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCentre.Click
@@ -429,6 +441,10 @@ Public Class frmDispViewRoutes
                         rs.MoveNext()
                     End If
                 Loop While Not (chekok = True) And (Not (rs.EOF))
+                If chekok = False Then
+                    rs.Close()
+                    Return myRetStr
+                End If
                 myRetStr = "OK"
                 cText &= FixNull(rs.Fields("STR").Value) & ", "
                 cText &= FixNull(rs.Fields("DLO").Value) & ", "
