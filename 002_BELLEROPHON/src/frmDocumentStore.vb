@@ -35,6 +35,7 @@ Public Class frmDocumentStore
     Private fileID As Integer
     Private myDialog As New OpenFileDialog
     Private mySaveDialog As New SaveFileDialog
+    Private myStructPanel As DevExpress.XtraEditors.PanelControl
 #End Region
 
 #Region " Procedures and functions "
@@ -94,8 +95,11 @@ Public Class frmDocumentStore
             grdDocsView.Columns("rDocument").Visible = False
             grdDocsView.Columns("linkID").Visible = False
 
-            Dim myPanel As New DevExpress.XtraEditors.PanelControl
-            Me.Controls.Add(myPanel)
+            If myStructPanel Is Nothing Then
+                myStructPanel = New DevExpress.XtraEditors.PanelControl
+                Me.Controls.Add(myStructPanel)
+            End If
+            Dim myPanel As DevExpress.XtraEditors.PanelControl = myStructPanel
             myPanel.Controls.Add(grdDocs)
             myPanel.Dock = Windows.Forms.DockStyle.Fill
 
@@ -113,6 +117,8 @@ Public Class frmDocumentStore
                 btnAdd.Text = "Replace"
                 myPanel.Controls.Add(btnRemove)
                 btnRemove.BringToFront()
+            Else
+                myPanel.Controls.Remove(btnRemove)
             End If
 
         Else
@@ -340,7 +346,7 @@ Public Class frmDocumentStore
                 Else
                     ' The file for this link is written under its own name in the local file path
                     ' and then opened.
-                    s3GBCode.GetFileFromDB("rDOCUMENT", "AGDOCUMENTSTORE", "LINKID = '" & Replace(linkID, "'", "''") & "'", s3GBCode.cnstFILEPATH & "\" & dRow("File Name"), myDad)
+                    s3GBCode.GetFileFromDB("rDOCUMENT", "AGDOCUMENTSTORE", "LINKID = '" & Replace(linkID, "'", "''") & "' AND DOCCATEGORY = 'Stock Structure'", s3GBCode.cnstFILEPATH & "\" & dRow("File Name"), myDad)
                     Process.Start(s3GBCode.cnstFILEPATH & "\" & dRow("File Name"))
                 End If
             End If
@@ -394,6 +400,7 @@ Public Class frmDocumentStore
             End While
         Else
             s3GBCode.cMsgBoxOK("OK", "No file extensions have been added to the system.", "No File Extensions", True, True)
+            myDocRS.Close()
             Exit Sub
         End If
         myDocRS.Close()
@@ -485,7 +492,7 @@ Public Class frmDocumentStore
                 Else
                     sType = sFileName.Substring((sFileName.IndexOf(".")), sFileName.Length - sFileName.IndexOf("."))
                     If grdDocsView.RowCount > 0 Then
-                        sInsertSQL = "DELETE FROM AGDOCUMENTSTORE WHERE LINKID = ?;"
+                        sInsertSQL = "DELETE FROM AGDOCUMENTSTORE WHERE LINKID = ? AND DOCCATEGORY = 'Stock Structure';"
                         ' This parameter is added before the insert's four, because the DELETE's ?
                         ' comes first in the combined command text.
                         myOleCommand.Parameters.AddWithValue("@oldLinkID", If(linkID, ""))
@@ -508,7 +515,7 @@ Public Class frmDocumentStore
                         s3GBCode.PutFileIntoDB("rDocument", "agDOCUMENTSTORE", "SYSDOCUMENTSTOREID = " & lGetID, myDialog.FileName, myDad)
 
                         s3GBCode.cMsgBoxOK("OK", "Document " & sFileName & " upload.", "Document Uploaded", False, True)
-                        popDocGrid()
+                        popDocGrid(" AND LINKID = '" & Replace(linkID, "'", "''") & "'")
 
                     Catch ex As Exception
                         s3GBCode.cMsgBoxOK("OK", "Error uploading document", "Upload Error", True, True)
@@ -558,8 +565,10 @@ Public Class frmDocumentStore
                 End While
             Else
                 s3GBCode.cMsgBoxOK("OK", "No file extensions have been added to the system.", "No File Extensions", True, True)
+                myDocRS.Close()
                 Exit Sub
             End If
+            myDocRS.Close()
 
             Dim sFilter As String = "Files (" & sString & ")|" & sString
             myDialog.Filter = sFilter
@@ -639,9 +648,9 @@ Public Class frmDocumentStore
         If docCategory = "Stock Structure" And s3GBCode.CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) And grdDocsView.FocusedRowHandle > -1 Then
             dataRow = grdDocsView.GetDataRow(grdDocsView.FocusedRowHandle)
             If s3GBCode.cMsgBox("Yes", "No", "Please confirm that you wish to remove the file " & dataRow("File Name") & "?", "Confirm Removal", False, False) = 1 Then
-                ' Stock structure removal deletes every row for the link, then reloads with the
-                ' link filter given explicitly.
-                myOleCommand.CommandText = "DELETE FROM AGDOCUMENTSTORE WHERE LINKID = ?"
+                ' Stock structure removal deletes the link's stock structure rows, then reloads
+                ' with the link filter given explicitly.
+                myOleCommand.CommandText = "DELETE FROM AGDOCUMENTSTORE WHERE LINKID = ? AND DOCCATEGORY = 'Stock Structure'"
                 myOleCommand.Parameters.AddWithValue("@linkID", If(linkID, ""))
                 Try
                     myOleCommand.ExecuteNonQuery()

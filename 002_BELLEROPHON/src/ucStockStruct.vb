@@ -152,7 +152,7 @@ Public Class ucStockStruct
 
     Public Function hasProgramLinked(ByRef linkID As Integer) As Boolean
         myCMD.Connection = myDAD.myOleConnection
-        myCMD.CommandText = "SELECT COUNT(RNAME) FROM agDOCUMENTSTORE WHERE LINKID = " & linkID
+        myCMD.CommandText = "SELECT COUNT(RNAME) FROM agDOCUMENTSTORE WHERE LINKID = " & linkID & " AND DOCCATEGORY = 'Stock Structure'"
         If FixNullInt(myCMD.ExecuteScalar()) > 0 Then
             hasProgramLinked = True
         Else
