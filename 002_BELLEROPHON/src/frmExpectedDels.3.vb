@@ -229,9 +229,9 @@ Partial Public Class frmExpectedDels
                         If myAlfaNum <> "" Then
                             myPOOrdType = GetOrdType(myAlfaNum)
                         Else
-                            ' With no digits in the reference, the type comes from the collation
-                            ' order numbers joined with no separator. For example, orders 12 and
-                            ' 34 give "1234". GetOrdType returns "UNKNOWN" when nothing matches.
+                            ' With no digits in the reference, the type comes from the first
+                            ' collation order number returned for the PO. GetOrdType returns
+                            ' "UNKNOWN" when nothing matches.
                             myPOOrdType = GetOrdType(GetPOCollationOrds(rsO.Fields("pPONO").Value))
                         End If
                         If myPOOrdType = "NORMAL" Then
@@ -352,10 +352,11 @@ Partial Public Class frmExpectedDels
         If rs.RecordCount > 0 Then
             rs.MoveFirst()
             Do While Not rs.EOF
-                numOrds = numOrds & rs.Fields("ORDNO").Value.ToString
+                If numOrds = "" Then numOrds = rs.Fields("ORDNO").Value.ToString
                 rs.MoveNext()
             Loop
         End If
+        rs.Close()
         GetPOCollationOrds = numOrds
 
     End Function
