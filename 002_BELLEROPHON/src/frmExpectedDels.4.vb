@@ -72,7 +72,7 @@ Partial Public Class frmExpectedDels
                         If itemBit <> "" Then
                             myOrdType = GetOrdType(itemBit)
                         Else
-                            myOrdType = GetOrdType(GetPOCollationOrds(CLng(itemBit)))
+                            myOrdType = GetOrdType(GetPOCollationOrds(CLng(mcurnode.Tag.ToString)))
                         End If
 
                         If myOrdType = "NORMAL" Then
@@ -398,7 +398,11 @@ Partial Public Class frmExpectedDels
                     cmsItem.Enabled = True
                 End If
                 sender.ContextMenuStrip = cmsItem
-                lblPONO.Text = e.Node.Parent.Tag.ToString
+                If e.Node.Level = 3 Then
+                    lblPONO.Text = e.Node.Parent.Parent.Tag.ToString
+                Else
+                    lblPONO.Text = e.Node.Parent.Tag.ToString
+                End If
 
             Else
                 If e.Node.Level = 2 Then
