@@ -476,6 +476,7 @@ Partial Public Class frmExpectedDels
             ' one is working.
             btnCreateGRN.Enabled = False
 
+            Try
             Cursor.Current = Cursors.WaitCursor
             Dim bSaved As Boolean
             bSaved = False
@@ -548,7 +549,10 @@ Partial Public Class frmExpectedDels
                 s3GBCode.cMsgBoxOK("Ok", "There are no PO's Ticked.", "No Ticked PO's", False, False)
             End If
 
+            Finally
+            Cursor.Current = Cursors.Default
             btnCreateGRN.Enabled = True
+            End Try
 
         End If
 
@@ -705,7 +709,7 @@ Partial Public Class frmExpectedDels
     Private Sub PrintFO(ByVal myOrdNo As String, ByVal crReportdocument As CrystalDecisions.CrystalReports.Engine.ReportDocument)
 
         Try
-            Dim cr As New frmCRView
+            Using cr As New frmCRView
             cr.crRPT.ReportSource = crReportdocument
             cr.crRPT.Zoom(1)
             'also pass the record selection formula
@@ -714,12 +718,13 @@ Partial Public Class frmExpectedDels
             ' lines that are not exploded. myOrdNo goes in unquoted, so it must be numeric.
             myString = "{s3ORDERS.SYSID} = " + myOrdNo.ToString + " AND {s3CUSTOMERADDRESSES.INVOICE} = 'Y' and (isnull({s3ORDERDETAIL.sEXPLODED}) or {s3ORDERDETAIL.sEXPLODED}=false)"
             cr.crRPT.SelectionFormula = myString
+            crReportdocument.RecordSelectionFormula = myString
             cr.crRPT.RefreshReport()
 
-            ' The viewer form is never shown. It only applies the selection before the document is
-            ' printed and disposed.
+            ' The viewer form is never shown. The selection is set on it and on the document before
+            ' the document is printed, and the form is then disposed.
             crReportdocument.PrintToPrinter(1, True, 0, 0)
-            cr.Dispose()
+            End Using
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error Printing the Factory Order.", "Error", False, False)
         End Try

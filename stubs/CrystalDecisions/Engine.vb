@@ -15,7 +15,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Inherits System.ComponentModel.Component
 
         Private fileName As String = ""
-        Friend SelectionFormula As String = ""
+        Public Property RecordSelectionFormula As String = ""
         Friend ViewerParameters As New ParameterFields
 
         Public ReadOnly Property IsLoaded As Boolean
@@ -83,7 +83,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         ' The rendered report, one line of text each, wrapped to fit the page.
         Friend Function Lines() As List(Of String)
             Dim raw As New List(Of String) From {Title(), "Report file: " & fileName, "Produced: " & Now.ToString("yyyy-MM-dd HH:mm"), ""}
-            If SelectionFormula <> "" Then raw.Add("Record selection: " & SelectionFormula)
+            If RecordSelectionFormula <> "" Then raw.Add("Record selection: " & RecordSelectionFormula)
             For Each p As ParameterField In ViewerParameters
                 raw.Add("Parameter " & p.Name & " = " & String.Join(", ", p.CurrentValues.ConvertAll(Function(v) Convert.ToString(v.Value))))
             Next

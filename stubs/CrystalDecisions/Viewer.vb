@@ -62,7 +62,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private Sub Pass()
             Dim doc As ReportDocument = TryCast(source, ReportDocument)
             If doc IsNot Nothing Then
-                doc.SelectionFormula = selection
+                doc.RecordSelectionFormula = selection
                 doc.ViewerParameters = parameters
             End If
             Invalidate()
