@@ -40,10 +40,10 @@ Partial Public Class frmExpectedDels
                                 'kartons have only one label 
                                 PrintLabel()
                             Else
-                                ' pQTYREC is read after ReceiveItem has updated it, so one label
-                                ' prints for each unit received so far on the line, not only this
-                                ' delivery.
-                                j = (s3GBCode.GetID("pQTYREC", "s3POLINE", "SYSID=" & tmp.Tag.ToString, myDad))
+                                ' ReceiveItem leaves the qty received in this delivery in
+                                ' txtOutStanding, so one label prints for each unit of this
+                                ' delivery only.
+                                j = CInt(txtOutStanding.Text)
                                 For i = 1 To j
                                     PrintLabel()
                                 Next
@@ -68,8 +68,10 @@ Partial Public Class frmExpectedDels
                 If s3GBCode.CondRecordCount(myDad, "s3POLINE", "pPONO=" & myNode.Tag.ToString & " AND pSTATUS = 'RECUN'") > 0 Then
                     myNode.ForeColor = Color.Purple
                 End If
-                ' The header status is set to myVal whether or not every line is received.
-                UpdateData("s3POMAIN", "pSTATUS", "'" & myVal & "'", "pPONO=" & myPONO)
+                ' The header status is set to REC only when every line is received.
+                If myVal <> "REC" OrElse s3GBCode.CondRecordCount(myDad, "s3POLINE", "pPONO=" & myPONO & " AND pSTATUS <> 'REC'") = 0 Then
+                    UpdateData("s3POMAIN", "pSTATUS", "'" & myVal & "'", "pPONO=" & myPONO)
+                End If
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error Setting the P.O. Status and Qty Received. Please Check.", "Error", False, False)
         End Try
