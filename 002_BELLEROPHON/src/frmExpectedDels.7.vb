@@ -29,6 +29,7 @@ Partial Public Class frmExpectedDels
             rs.Close()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "Error : " & ex.ToString, "Error on print label", True, True)
+            Exit Sub
 
         End Try
 
@@ -80,6 +81,9 @@ Partial Public Class frmExpectedDels
         objGraphics.DrawString("SUP CODE: " & mySuppCode, objFont, Brushes.Black, 2, 15)
         objGraphics.DrawString("SUP NAME: " & mySuppName, objFont, Brushes.Black, 2, 20)
         objGraphics.DrawString("RANGE   : " & myRange, objFont, Brushes.Black, 2, 25)
+
+        objFont.Dispose()
+        objFont2.Dispose()
 
     End Sub
 
@@ -275,6 +279,7 @@ Partial Public Class frmExpectedDels
                         For Each myNodeB In myTV.Nodes
 
                             For Each myNodeC In myNodeB.Nodes
+                                myCheckedCount = False
                                 For Each myNodeD In myNodeC.Nodes
 
                                     If myNodeD.Nodes.Count > 0 Then 'PO
@@ -344,7 +349,7 @@ Partial Public Class frmExpectedDels
 
                             Next  'myNodeC
 
-                            ' The flag is reset per second-level node, not per PO node.
+                            ' The flag is reset per PO node and again per second-level node.
                             myCheckedCount = False
 
                         Next  'myNodeB
@@ -422,9 +427,9 @@ Partial Public Class frmExpectedDels
     End Sub
 
     Private Sub ShowAllPOsForToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAllPOsForToolStripMenuItem.Click
+        Dim rs As New ADODB.Recordset
         Try
             Dim mySql As String = ""
-            Dim rs As New ADODB.Recordset
             Dim myResponse As String = ""
             Dim mySuppName As String = ""
             Dim myDT As New Date
@@ -448,13 +453,14 @@ Partial Public Class frmExpectedDels
                         mySuppID = s3GBCode.GetID("pSUPPNAME", "s3POMAIN", "pPONO=" & s3GBCode.FixNullInt(rs("pPONO").Value).ToString, myDad)
                         myReqDelDate = s3GBCode.GetText("pREQDELDATE", "s3POMAIN", "pPONO=" & s3GBCode.FixNullInt(rs("pPONO").Value).ToString, myDad)
 
+                        Dim myDTText As String = ""
                         If myReqDelDate <> "" Then
                             myDT = myReqDelDate
-                            myDT = Format(myDT, "dd/MM/yyyy")
+                            myDTText = Format(myDT, "dd/MM/yyyy")
                         End If
 
                         mySuppName = s3GBCode.GetText("sCOMPANYNAME", "s3SUPPLIERS", "SYSID=" & mySuppID, myDad)
-                        myResponse = myResponse & s3GBCode.FixNullInt(rs("pPONO").Value).ToString & " (Req Del Date:" & myDT & ") - " & mySuppName & vbNewLine
+                        myResponse = myResponse & s3GBCode.FixNullInt(rs("pPONO").Value).ToString & " (Req Del Date:" & myDTText & ") - " & mySuppName & vbNewLine
                     End If
                     rs.MoveNext()
 
@@ -471,6 +477,7 @@ Partial Public Class frmExpectedDels
 
         Catch ex As Exception
             ' Any failure, including no selected node, ends with this generic message.
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             s3GBCode.cMsgBoxOK("Ok", "An Error was encountered. Could not show PO's.", "Error", False, False)
         End Try
 
