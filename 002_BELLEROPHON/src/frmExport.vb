@@ -189,6 +189,7 @@ Public Class frmExport
                 Catch myReaderr As Exception
                     myErr = True
                 End Try
+                Try
                 If myErr = False Then
                     PrintLine(1, myPrev)
                     ' The second header row has one tag per fixed column (seven). The range
@@ -314,6 +315,11 @@ Public Class frmExport
                 Else
                     cMsgBoxOK("Ok", "Could not Open the File. It may already be in Use.", "File Error", False, False)
                 End If
+                Catch ex As Exception
+                    myErr = True
+                End Try
+            Else
+                myErr = True
             End If
             '   Tidy up
             Try
@@ -341,6 +347,8 @@ Public Class frmExport
                 cMsgBoxOK("Ok", "Product Export Aborted.", "Export Stopped", False, False)
                 ' bStop is cleared so the next export is not stopped at once.
                 bStop = False
+            ElseIf myErr = True Then
+                cMsgBoxOK("Ok", "Product Export Failed.", "Export Failed", False, False)
             Else
                 cMsgBoxOK("Ok", "Product Information Saved as '" & mySaver.FileName & "'", "Success", False, False)
             End If
