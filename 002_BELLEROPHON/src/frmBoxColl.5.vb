@@ -214,9 +214,11 @@ Partial Public Class frmBoxColl
                     For i = 0 To myListBox.Items.Count - 1
                         Try
                             myBoxID = myListBox.Items(i)
-                            myQuery = "DELETE FROM s3FOBOM where FOCOLLID=" & myBoxID & ";DELETE FROM s3FOCOLL where SYSID=" & myBoxID & ";DELETE FROM s3FOCOLL WHERE iPARENT=" & myBoxID
+                            myQuery = "UPDATE s3ORDERDETAIL set sDETPROG =" & s3GBCode.cnstASSEMBLED & " WHERE SYSID IN (SELECT ORDLINEID FROM s3FOBOM where FOCOLLID=?);DELETE FROM s3FOBOM where FOCOLLID=" & myBoxID & ";DELETE FROM s3FOCOLL where SYSID=" & myBoxID & ";DELETE FROM s3FOCOLL WHERE iPARENT=" & myBoxID
                             myCMD.Connection = myDad.myOleConnection
                             myCMD.CommandText = myQuery
+                            myCMD.Parameters.Clear()
+                            myCMD.Parameters.AddWithValue("@FOCOLLID", CLng(myBoxID))
                             myCMD.ExecuteScalar()
                         Catch ex As Exception
                             s3GBCode.cMsgBoxOK("OK", ex.Message.ToString, "Error on Box Delete", True, True)

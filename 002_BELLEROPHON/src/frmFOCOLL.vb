@@ -197,6 +197,7 @@ Public Class frmFOCOLL
             End If
             MyRS.MoveNext()
         End While
+        MyRS.Close()
     End Sub
     Private Sub btFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFind.Click
         If txtFindOrder.Text <> "" Then
@@ -419,16 +420,21 @@ Public Class frmFOCOLL
                 Dim Mycommand As New System.Data.OleDb.OleDbCommand
                 If CheckPacked(myVal) = True Then
                     Try
-                        ' Both deletes are sent as one batch. The link rows go first, so no
-                        ' s3FOBOM row is left pointing at the box that is removed.
-                        Dim myMsg = "DELETE FROM s3FOBOM where FOCOLLID=" & CLng(myVal) & ";DELETE FROM s3FOCOLL where SYSID=" & CLng(myVal)
+                        ' The box's lines are set back to assembled and both deletes follow, in one batch. The
+                        ' link rows go before the box, so no s3FOBOM row is left pointing at the box removed.
+                        Dim myMsg = "UPDATE s3ORDERDETAIL set sDETPROG =" & cnstASSEMBLED & " WHERE SYSID IN (SELECT ORDLINEID FROM s3FOBOM where FOCOLLID=?);DELETE FROM s3FOBOM where FOCOLLID=" & CLng(myVal) & ";DELETE FROM s3FOCOLL where SYSID=" & CLng(myVal)
                         Mycommand.Connection = myDad.myOleConnection
                         Mycommand.CommandText = myMsg
+                        Mycommand.Parameters.AddWithValue("@FOCOLLID", CLng(myVal))
                         Mycommand.ExecuteScalar()
                     Catch myERR As Exception
-                        cMsgBoxOK("OK", myERR.InnerException.ToString(), "Error on Box Delete", True, True)
+                        cMsgBoxOK("OK", myERR.ToString(), "Error on Box Delete", True, True)
                     End Try
-                    PopulateDetail(txtFindOrder.Text)
+                    Try
+                        PopulateDetail(txtFindOrder.Text)
+                    Catch myERR As Exception
+                        lvdetails.Items.Clear()
+                    End Try
                     RefreshBoxes(txtFindOrder.Text)
                 Else
                     cMsgBoxOK("OK", "Cannot delete a box when it has been put on a vehicle or delivered", "Error on Box Delete", True, True)
@@ -456,9 +462,9 @@ Public Class frmFOCOLL
                             ' one link row is removed.
                             Dim myMsg = "DELETE FROM s3FOBOM where SYSID=" & CLng(mlvi.SubItems(5).Text)
                             Mycommand.Connection = myDad.myOleConnection
-                            Mycommand.CommandText = myMsg
+                            Mycommand.CommandText = "UPDATE s3ORDERDETAIL set sDETPROG =" & cnstASSEMBLED & " WHERE SYSID IN (SELECT ORDLINEID FROM s3FOBOM where SYSID=" & CLng(mlvi.SubItems(5).Text) & ")"
                             Mycommand.ExecuteScalar()
-                            Mycommand.CommandText = "UPDATE s3ORDERDETAIL set sDETPROG =" & cnstASSEMBLED & " WHERE SYSID=" & CLng(mlvi.SubItems(5).Text)
+                            Mycommand.CommandText = myMsg
                             Mycommand.ExecuteScalar()
                         Catch myERR As Exception
                             cMsgBoxOK("OK", myERR.ToString(), "Error on Box Take Out", True, True)
@@ -537,7 +543,7 @@ Public Class frmFOCOLL
         g.DrawImage(myMetaFile, 0, 50)
         g.DrawString("Order No:SO" & txtFindOrder.Text, myFontB, Brushes.Black, 2, 4)
         g.DrawString("Customer No:" & txtShowroomNo.Text, myFontN, Brushes.Black, 2, 9)
-        g.DrawString("Customer Ref:" & txtCustName.Text, myFontN, Brushes.Black, 2, 12)
+        g.DrawString("Customer Ref:" & txtCustRef.Text, myFontN, Brushes.Black, 2, 12)
         If Len(txtDElName.Text) > 41 Then
             g.DrawString(Mid(txtDElName.Text, 1, 41), myFontS, Brushes.Black, 2, 16)
             g.DrawString(Mid(txtDElName.Text, 42, Len(txtDElName.Text)), myFontS, Brushes.Black, 2, 19)
@@ -637,6 +643,7 @@ Public Class frmFOCOLL
         End If
     End Sub
     Private Sub txtFindOrder_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFindOrder.TextChanged
+        txtFindOrder.BackColor = Color.LightGray
     End Sub
 
     Private Sub TickAllByCodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TickAllByCodeToolStripMenuItem.Click
