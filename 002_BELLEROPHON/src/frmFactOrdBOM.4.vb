@@ -43,7 +43,7 @@ Partial Public Class frmFactOrdBOM
                 Try
                     SysStock = s3GBCode.FixNullInt(TheCmd.ExecuteScalar)
                 Catch ex As Exception
-
+                    SysStock = 0
                 End Try
                 ' A zero system stock blanks the label without a second query.
                 If Not SysStock = 0 Then

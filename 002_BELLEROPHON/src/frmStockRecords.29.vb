@@ -461,6 +461,7 @@ Partial Public Class frmStockRecords
                 Try
                     TypeID = FixNullInt(rsCM.ExecuteScalar)
                 Catch ex As Exception
+                    TypeID = 0
                 End Try
 
                 ' A stored ID of 0 or NULL leaves the label empty.

@@ -377,7 +377,7 @@ Partial Public Class frmStockRecordsBAK
                     iRead = s3GBCode.FixNullInt(rtnCmd.ExecuteScalar)
 
                 Catch ex As Exception
-
+                    iRead = 0
                 End Try
 
                 ' Zero means no type is set for that side, and the label is blanked.
