@@ -155,6 +155,7 @@ Partial Public Class frmFactOrders2
             End If
             myRS.Close()
         Catch ex As Exception
+            If myRS.State = ADODB.ObjectStateEnum.adStateOpen Then myRS.Close()
             cMsgBoxOK("Ok", "Error Populating the Factory Order List.", "Error", False, False)
         End Try
     End Sub
