@@ -48,8 +48,9 @@ Partial Public Class frmFactOrders2
             Dim rs1 As New ADODB.Recordset
             Dim strProc As String = ""
             Try
+                txtItemNotes.Text = ""
                 ' Column 14 holds the detail row SYSID, and CLng makes sure only a number goes
-                ' into the query. Errors are swallowed and the notes box is left as it was.
+                ' into the query. Errors are swallowed and the notes box is left empty.
                 strProc = "SELECT sLINENOTES FROM s3ORDERDETAIL WHERE SYSID=" & CLng(lviewItems.SelectedItems(0).SubItems(14).Text).ToString
                 rs1.Open(strProc, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 If rs1.RecordCount > 0 Then txtItemNotes.Text = s3GBCode.FixNull(rs1.Fields("sLINENOTES").Value)
@@ -285,10 +286,16 @@ Partial Public Class frmFactOrders2
         Dim thePrintDoc As New Drawing.Printing.PrintDocument
         Dim pdia As New System.Windows.Forms.PrintDialog
         thePrintDoc.DocumentName = myDocName
-        thePrintDoc.DefaultPageSettings.PaperSize = pdia.PrinterSettings.DefaultPageSettings.PaperSize
+        Try
+            ' If the paper size can't be copied from the default printer settings, the document
+            ' keeps its own default.
+            thePrintDoc.DefaultPageSettings.PaperSize = pdia.PrinterSettings.DefaultPageSettings.PaperSize
+        Catch ex As Exception
+
+        End Try
         AddHandler thePrintDoc.PrintPage, AddressOf PrintDocumentOnPrintPageFromDLL
-        ' Any failure in the first Print call is retried once; a second failure goes to the
-        ' caller.
+        ' Any failure in the first Print call is retried once on the default printer; a second
+        ' failure shows a message.
         Try
             If s3GBCode.cnstDOCPRINTER <> "" Then
                 thePrintDoc.PrinterSettings.PrinterName = s3GBCode.cnstDOCPRINTER
@@ -297,7 +304,16 @@ Partial Public Class frmFactOrders2
                 thePrintDoc.Print()
             End If
         Catch exx As Exception
-            thePrintDoc.Print()
+            Try
+                thePrintDoc.PrinterSettings.PrinterName = pdia.PrinterSettings.PrinterName
+                myPrintDown = 10
+                myPrintStart = 0
+                myPrintMorePages = False
+                myPrintPageNo = 1
+                thePrintDoc.Print()
+            Catch ex2 As Exception
+                s3GBCode.cMsgBoxOK("Ok", "There was an Error Printing the Bar Codes.", "Error", False, False)
+            End Try
         End Try
     End Sub
 
@@ -373,6 +389,7 @@ Partial Public Class frmFactOrders2
             Loop
             rsBatchInfo.Close()
             ' A failed status lookup is swallowed so the barcode sheet still prints.
+            OrderStatus = ""
             Try
                 Dim myStatusProg As String = CType(s3GBCode.GetID("ORDPROGRESS", "s3ORDERS", "SYSID=" & myOrderID, myDad), String)
                 OrderStatus = s3GBCode.GetText("oDESCRIPTION", "s3ORDERPROGRESS", "SYSID=" & myStatusProg, myDad)
@@ -401,7 +418,7 @@ Partial Public Class frmFactOrders2
             g.DrawString("__________________________________________________________________________________", newFont, Brushes.Black, 10, myPrintDown)
             myPrintDown = myPrintDown + 4
             rCount = rCount + 1
-            If rCount = 14 Then
+            If rCount = 14 AndAlso i < myPrintCount Then
                 myPrintMorePages = True
                 myPrintPageNo = myPrintPageNo + 1
                 Exit For
@@ -421,11 +438,10 @@ Partial Public Class frmFactOrders2
     End Sub
 
     Private Sub tRefresh_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tRefresh.Tick
-        ' With search text present, the refresh re-runs that search. The box is focused first
-        ' because SendKeys goes to the focused control.
+        ' With search text present, the refresh re-runs that search through the box's Enter
+        ' handling.
         If txtFindOrder.Text <> "" Then
-            txtFindOrder.Focus()
-            SendKeys.Send("{ENTER}")
+            txtFindOrder_KeyDown(txtFindOrder, New KeyEventArgs(Keys.Enter))
         Else
             btnRefreshList.PerformClick()
         End If
