@@ -71,6 +71,8 @@ Partial Public Class frmFactOrders2
             End If
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error trying to View the Shop Floor Factory Order.", "Error", False, False)
+        Finally
+            If rsMain.State = ADODB.ObjectStateEnum.adStateOpen Then rsMain.Close()
         End Try
     End Sub
 
