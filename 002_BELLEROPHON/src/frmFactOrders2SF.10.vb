@@ -72,6 +72,11 @@ Partial Public Class frmFactOrders2SF
         graph.DrawString(prodcol, font8pt25Regular, Brushes.Black, 2, 42)
         graph.DrawString(ourrange, font8pt25Regular, Brushes.Black, 2, 45)
         graph.DrawString(cusptref, font8pt25Regular, Brushes.Black, 2, 48)
+        imagemeta.Dispose()
+        imagemeta2.Dispose()
+        font8pt25Regular.Dispose()
+        font9Bold.Dispose()
+        font6Regular.Dispose()
     End Sub
     ''' <summary>
     ''' Returns the customer's alias for a range name, or "" when there is none. An alias set for
@@ -176,6 +181,11 @@ Partial Public Class frmFactOrders2SF
         graph.DrawString(prodcol, font8pt25Regular, Brushes.Black, 2, 42)
         graph.DrawString(ourrange, font8pt25Regular, Brushes.Black, 2, 45)
         graph.DrawString(cusptref, font8pt25Regular, Brushes.Black, 2, 48)
+        imagemeta.Dispose()
+        imagemeta2.Dispose()
+        font8pt25Regular.Dispose()
+        font9Bold.Dispose()
+        font6Regular.Dispose()
     End Sub
     ''' <summary>
     ''' Both refresh timers are stopped while the loop runs so that a reload cannot replace
@@ -187,11 +197,12 @@ Partial Public Class frmFactOrders2SF
             myUpdateOrdProg = True
             tRefresh.Enabled = False
             tRefreshItems.Enabled = False
+            Dim bSaveFailed As Boolean = False
             For i As Int16 = 0 To lviewItems.Items.Count - 1
                 Try
                     ' CLng makes the WHERE clause a plain number. A non-numeric SYSID throws, and
-                    ' that row is skipped by the empty Catch while the rest continue.
-                    UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstPICKED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
+                    ' that row is skipped by the Catch while the rest continue.
+                    UpdateData("s3ORDERDETAIL", "sDETPROG", cnstPICKED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
                     lviewItems.Items(i).SubItems(15).Text = cnstPICKED
 
                     ' Row colours are white text by default, black when column 13 is "Yes", and
@@ -208,13 +219,17 @@ Partial Public Class frmFactOrders2SF
                         lviewItems.Items(i).BackColor = Color.Red
                     End If
                 Catch ex As Exception
-
+                    bSaveFailed = True
                 End Try
             Next
-            UpdateOrderProgress(cnstPICKED)
+            If bSaveFailed Then
+                cMsgBoxOK("Ok", "There was an Error Updating the Item Status.", "Error", False, False)
+            Else
+                UpdateOrderProgress(cnstPICKED)
+            End If
             GetOrdDetail(myOrderNo)
-            tRefresh.Enabled = True
-            tRefreshItems.Enabled = True
+            tRefresh.Enabled = Not chkHoldRef.Checked
+            tRefreshItems.Enabled = Not chkHoldRef.Checked
             CalcAssembledUnits()
         End If
     End Sub
@@ -265,11 +280,12 @@ Partial Public Class frmFactOrders2SF
             myUpdateOrdProg = True
             tRefresh.Enabled = False
             tRefreshItems.Enabled = False
+            Dim bSaveFailed As Boolean = False
             For i As Int16 = 0 To lviewItems.Items.Count - 1
                 Try
                     ' Same flow as the picked handler; only the status constant and the orange
                     ' status colour differ.
-                    UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstASSEMBLED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
+                    UpdateData("s3ORDERDETAIL", "sDETPROG", cnstASSEMBLED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
                     lviewItems.Items(i).SubItems(15).Text = cnstASSEMBLED
                     lviewItems.Items(i).ForeColor = Color.White
                     lviewItems.Items(i).BackColor = Color.Orange
@@ -282,13 +298,17 @@ Partial Public Class frmFactOrders2SF
                         lviewItems.Items(i).BackColor = Color.Orange
                     End If
                 Catch ex As Exception
-
+                    bSaveFailed = True
                 End Try
             Next
-            UpdateOrderProgress(cnstASSEMBLED)
+            If bSaveFailed Then
+                cMsgBoxOK("Ok", "There was an Error Updating the Item Status.", "Error", False, False)
+            Else
+                UpdateOrderProgress(cnstASSEMBLED)
+            End If
             GetOrdDetail(myOrderNo)
-            tRefresh.Enabled = True
-            tRefreshItems.Enabled = True
+            tRefresh.Enabled = Not chkHoldRef.Checked
+            tRefreshItems.Enabled = Not chkHoldRef.Checked
             CalcAssembledUnits()
         End If
     End Sub
@@ -297,11 +317,12 @@ Partial Public Class frmFactOrders2SF
             myUpdateOrdProg = True
             tRefresh.Enabled = False
             tRefreshItems.Enabled = False
+            Dim bSaveFailed As Boolean = False
             For i As Int16 = 0 To lviewItems.Items.Count - 1
                 Try
                     ' Same flow as the picked handler; only the status constant and the lime green
                     ' status colour differ.
-                    UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstPACKED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
+                    UpdateData("s3ORDERDETAIL", "sDETPROG", cnstPACKED, "SYSID=" & CLng(lviewItems.Items(i).SubItems(14).Text).ToString)
                     lviewItems.Items(i).SubItems(15).Text = cnstPACKED
                     lviewItems.Items(i).ForeColor = Color.White
                     lviewItems.Items(i).BackColor = Color.LimeGreen
@@ -315,16 +336,20 @@ Partial Public Class frmFactOrders2SF
                         lviewItems.Items(i).BackColor = Color.LimeGreen
                     End If
                 Catch ex As Exception
-
+                    bSaveFailed = True
                 End Try
             Next
-            UpdateOrderProgress(cnstPACKED)
+            If bSaveFailed Then
+                cMsgBoxOK("Ok", "There was an Error Updating the Item Status.", "Error", False, False)
+            Else
+                UpdateOrderProgress(cnstPACKED)
+            End If
             GetOrdDetail(myOrderNo)
             ' Labels are printed only when the checkbox is ticked. This runs after GetOrdDetail
             ' has reloaded the list and before the timers restart.
             If chkLblonPack.Checked Then cmsAllItemsPrint.PerformClick()
-            tRefresh.Enabled = True
-            tRefreshItems.Enabled = True
+            tRefresh.Enabled = Not chkHoldRef.Checked
+            tRefreshItems.Enabled = Not chkHoldRef.Checked
             CalcAssembledUnits()
         End If
     End Sub
