@@ -75,7 +75,7 @@ Partial Public Class frmFactOrders2SF
                         ' Only the first row of the result is used for each BOM part.
                         If handsRS.RecordCount > 0 Then
 
-                            AddExplodedItem(myOrdNo, handsRS.Fields("bSTOCKID").Value.ToString, handsRS.Fields("sRANGEID").Value.ToString, _
+                            AddExplodedItem(myOrdNo, handsRS.Fields("bCHILD").Value.ToString, handsRS.Fields("sRANGEID").Value.ToString, _
                             orditemRS.Fields("sCARCASS").Value.ToString, handsRS.Fields("BOMQTY").Value.ToString, orditemRS.Fields("ITEMID").Value.ToString, GetBOMHanding(orditemRS.Fields("sITEM").Value.ToString, myList.Items(i).ToString))
 
                             If handsRS.Fields("sTYPECODE").Value = 2 Or handsRS.Fields("sTYPECODE").Value = 3 Then '-- is handle
@@ -111,7 +111,7 @@ Partial Public Class frmFactOrders2SF
                                     ' line's hCODE.
                                     myhand = GetText("hCODE", "s3ORDERHANDING", "SYSID=" & handsRS.Fields("BOMHANDING").Value.ToString, myDad)
                                     If myhand = "" Then
-                                        myhand = CType(orditemRS.Fields("hCODE").Value, String)
+                                        myhand = FixNull(orditemRS.Fields("hCODE").Value)
                                     End If
                                     'get the description of the part.
                                     Dim myHandType As String
@@ -140,7 +140,7 @@ Partial Public Class frmFactOrders2SF
                                         Dim myDrwRang As String
                                         myDrwRang = handsRS.Fields("sRANGEID").Value.ToString
                                         If GetID("SYSID", "s3STOCKRANGECOSTING", "sSTOCKID=" & myDrw & " AND sRANGEID=" & myDrwRang, myDad) = 0 Then myDrwRang = CType(GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'", myDad), String)
-                                        AddExplodedItem(myOrdNo, myDrw, myDrwRang, orditemRS.Fields("sCARCASS").Value.ToString, handsRS.Fields("BOMQTY").Value.ToString, _
+                                        AddExplodedItem(myOrdNo, myDrw, myDrwRang, orditemRS.Fields("sCARCASS").Value.ToString, myMPQty.ToString, _
                                         orditemRS.Fields("ITEMID").Value.ToString, GetBOMHanding(orditemRS.Fields("sITEM").Value.ToString, myList.Items(i).ToString))
 
                                     End If
@@ -168,6 +168,8 @@ Partial Public Class frmFactOrders2SF
 
     Private Sub ExplodeItems1(ByVal myOrdNo As String)
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        Dim orditemRS As New ADODB.Recordset
+        Dim handsRS As New ADODB.Recordset
         Try
             UpdateData("s3ORDERS", "EXPLODED", "'True'", "SYSID=" & myOrdNo)
 
@@ -180,8 +182,6 @@ Partial Public Class frmFactOrders2SF
             Dim myList As New ListView
             Dim mySQL As String = ""
 
-            Dim orditemRS As New ADODB.Recordset
-            Dim handsRS As New ADODB.Recordset
 
             'get all the itms for this order
             mySQL = "SELECT *,s3ORDERHANDING.hCODE,s3ORDERDETAIL.SYSID AS ITEMID FROM s3ORDERDETAIL " & _
@@ -237,7 +237,7 @@ Partial Public Class frmFactOrders2SF
 
                             ' The BOM child itself is always added. Handle and drawer lines are
                             ' added on top of it.
-                            AddExplodedItem(myOrdNo, handsRS.Fields("bSTOCKID").Value.ToString, handsRS.Fields("sRANGEID").Value.ToString, _
+                            AddExplodedItem(myOrdNo, handsRS.Fields("bCHILD").Value.ToString, handsRS.Fields("sRANGEID").Value.ToString, _
                             orditemRS.Fields("sCARCASS").Value.ToString, handsRS.Fields("BOMQTY").Value.ToString, orditemRS.Fields("ITEMID").Value.ToString, GetBOMHanding(orditemRS.Fields("sITEM").Value.ToString, myList.Items(i).SubItems(0).Text))
 
                             If handsRS.Fields("sTYPECODE").Value = 2 Or handsRS.Fields("sTYPECODE").Value = 3 Then '-- is handle
@@ -274,7 +274,7 @@ Partial Public Class frmFactOrders2SF
                                     Dim myhand As String
                                     myhand = GetText("hCODE", "s3ORDERHANDING", "SYSID=" & myH1.ToString, myDad)
                                     If myhand = "" Then
-                                        myhand = CType(orditemRS.Fields("hCODE").Value, String)
+                                        myhand = FixNull(orditemRS.Fields("hCODE").Value)
                                     End If
                                     'get the description of the part.
                                     Dim myHandType As String
@@ -337,6 +337,8 @@ Partial Public Class frmFactOrders2SF
             End If
             orditemRS.Close()
         Catch ex As Exception
+            If handsRS.State = ADODB.ObjectStateEnum.adStateOpen Then handsRS.Close()
+            If orditemRS.State = ADODB.ObjectStateEnum.adStateOpen Then orditemRS.Close()
             cMsgBoxOK("Ok", "There was an Error Exploding the Boughtin Items. Please contact I.T. for further assistance.", "Error", False, False)
         End Try
 
