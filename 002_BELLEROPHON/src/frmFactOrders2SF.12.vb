@@ -52,6 +52,7 @@ Partial Public Class frmFactOrders2SF
                 Loop
 
             End If
+            myTempRecordSet1.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Adding the Boughtin Items to the Order.", "Error", False, False)
         End Try
@@ -101,10 +102,9 @@ Partial Public Class frmFactOrders2SF
             If myTempRecordSet1.RecordCount > 0 Then
                 myTempRecordSet1.MoveFirst()
                 Do While Not myTempRecordSet1.EOF
-                    ' The outer joins keep order lines that have no matching stock type, but a
-                    ' null sTYPECODE makes CShort throw. Rows before it stay listed and the labels
-                    ' are left unchanged.
-                    Dim myTSK As Short = CShort(myTempRecordSet1!sTYPECODE)
+                    ' The outer joins keep order lines that have no matching stock type. A null
+                    ' sTYPECODE is read as 0, so such rows are listed under Other.
+                    Dim myTSK As Short = CShort(FixNullInt(myTempRecordSet1!sTYPECODE))
                     Dim myListitem As ListViewItem = New ListViewItem(CStr(CInt(myTempRecordSet1!sQTY)))
                     Dim myX As Long = FixNullInt(myTempRecordSet1!sX)
                     Dim myY As Long = FixNullInt(myTempRecordSet1!sY)
@@ -142,6 +142,7 @@ Partial Public Class frmFactOrders2SF
             End If
             lblHandles.Text = "Handles (" & myHandleNum.ToString & ")"
             lblOther.Text = "Other (" & myOtherNum.ToString & ")"
+            myTempRecordSet1.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Getting the Exploded Boughtin Items.", "Error", False, False)
         End Try
@@ -308,13 +309,13 @@ Partial Public Class frmFactOrders2SF
             Try
                 ' The colour checks run in order, so a row whose subitem 17 is "False" ends dark
                 ' blue even when subitem 13 is "Yes". The counter is a Short, so more than 32767
-                ' rows overflows into the empty catch.
+                ' rows overflows into the catch.
                 For i As Short = 0 To lviewItems.Items.Count - 1
                     ' Only rows whose subitem 16 text is exactly 4, 18 or 19 are changed. If one
                     ' update throws, rows already changed stay changed, and the reload below still
                     ' runs.
                     If lviewItems.Items.Item(i).SubItems(16).Text = "4" Or lviewItems.Items.Item(i).SubItems(16).Text = "18" Or lviewItems.Items.Item(i).SubItems(16).Text = "19" Then
-                        UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstDELNOTSIGNED, "SYSID=" & lviewItems.Items.Item(i).SubItems(14).Text)
+                        UpdateData("s3ORDERDETAIL", "sDETPROG", cnstDELNOTSIGNED, "SYSID=" & lviewItems.Items.Item(i).SubItems(14).Text)
                         lviewItems.Items.Item(i).SubItems(15).Text = cnstDELNOTSIGNED
                         lviewItems.Items.Item(i).ForeColor = Color.White
                         lviewItems.Items.Item(i).BackColor = Color.DeepSkyBlue
@@ -329,11 +330,11 @@ Partial Public Class frmFactOrders2SF
                     End If
                 Next
             Catch ex As Exception
-
+                cMsgBoxOK("Ok", "There was an Error Marking the Phantom Items as Despatched.", "Error", False, False)
             End Try
             GetOrdDetail(myOrderNo)
-            tRefresh.Enabled = True
-            tRefreshItems.Enabled = True
+            tRefresh.Enabled = Not chkHoldRef.Checked
+            tRefreshItems.Enabled = Not chkHoldRef.Checked
             CalcAssembledUnits()
         End If
 
@@ -448,9 +449,13 @@ Partial Public Class frmFactOrders2SF
                 pkListPrintDoc.Print()
             End If
         Catch ex As System.Exception
-            ' The retry keeps any printer name already set and sits outside the Try, so a second
-            ' failure reaches the caller.
-            pkListPrintDoc.Print()
+            ' The retry goes to the default printer, and a second failure shows a message.
+            Try
+                pkListPrintDoc.PrinterSettings.PrinterName = myPrintDialog.PrinterSettings.PrinterName
+                pkListPrintDoc.Print()
+            Catch ex2 As System.Exception
+                cMsgBoxOK("Ok", "There was an Error Printing the Labels.", "Error", False, False)
+            End Try
         End Try
     End Sub
 
