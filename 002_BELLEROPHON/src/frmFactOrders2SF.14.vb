@@ -31,6 +31,7 @@ Partial Public Class frmFactOrders2SF
         sSQL = ""
         ' This dialog is never shown. It is used only to read printer settings.
         Dim pdQue As New PrintDialog()
+        Try
         For Each lvi In lviewFactOrders.Items
 
             '----------------------------------------------THIS GETS ALL THE DRAWERS FOR EACH ORDER
@@ -110,9 +111,11 @@ Partial Public Class frmFactOrders2SF
             ' Open.
             myAPPLRS.Close()
         Next
-
-        btnPrintAppl.Enabled = True
-        Cursor.Current = Cursors.Default
+        Finally
+            If myAPPLRS.State <> ObjectStateEnum.adStateClosed Then myAPPLRS.Close()
+            btnPrintAppl.Enabled = True
+            Cursor.Current = Cursors.Default
+        End Try
     End Sub
     Private Function GetDelAddress(ByVal myOrdNo As String) As String
         Dim sSQL, sAdd As String
@@ -143,6 +146,7 @@ Partial Public Class frmFactOrders2SF
             sAdd = sAdd & FixNull(rsAddr.Fields("CUSTADD5").Value) & ","
             sAdd = sAdd & FixNull(rsAddr.Fields("CUSTPCODE").Value)
         End If
+        rsAddr.Close()
         GetDelAddress = sAdd
     End Function
     ''' <summary>
@@ -211,6 +215,9 @@ Partial Public Class frmFactOrders2SF
         graphicsObj.DrawString(DescText, labelFont, Brushes.Black, 2, 42)
         graphicsObj.DrawString(RangeText, labelFont, Brushes.Black, 2, 45)
         graphicsObj.DrawString(CarcText, labelFont, Brushes.Black, 2, 48)
+        labelFont.Dispose()
+        smallFont.Dispose()
+        smallestFont.Dispose()
 
     End Sub
 #End Region
@@ -229,6 +236,7 @@ Partial Public Class frmFactOrders2SF
     Private Sub cmsAllAwaitDel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsAllAwaitDel.Click
         Dim i As Short
         Dim myRESP As Long
+        Dim blLineFailed As Boolean = False
         myRESP = cMsgBox("Yes", "No", "Change All Items Status to Awaiting Delivery?", "Confirm Change", False, False)
         If myRESP <> vbOK Then Exit Sub
 
@@ -240,13 +248,13 @@ Partial Public Class frmFactOrders2SF
         tRefreshItems.Enabled = False
 
         For i = 0 To (lviewItems.Items.Count - 1)
-            ' A failure on one line is ignored and the loop goes on to the next line. The list
+            ' A failure on one line is noted and the loop goes on to the next line. The list
             ' reload afterwards shows what was actually stored.
             Try
                 ' Column 14 holds the detail SYSID and column 15 its progress. Column 13 = "Yes"
                 ' switches the text to black. Column 17 = "False" is tested last, so its dark blue
                 ' wins over black.
-                UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstAWAITDEL, "SYSID=" & lviewItems.Items(i).SubItems(14).Text)
+                UpdateData("s3ORDERDETAIL", "sDETPROG", cnstAWAITDEL, "SYSID=" & lviewItems.Items(i).SubItems(14).Text)
                 lviewItems.Items(i).SubItems(15).Text = cnstAWAITDEL
                 lviewItems.Items(i).ForeColor = Color.White
                 lviewItems.Items(i).BackColor = Color.LightBlue
@@ -259,16 +267,21 @@ Partial Public Class frmFactOrders2SF
                     lviewItems.Items(i).BackColor = Color.LightBlue
                 End If
             Catch ex As Exception
+                blLineFailed = True
             End Try
         Next
 
         ' Order-level progress is set only after every line has been written.
+        If blLineFailed = False Then
         UpdateOrderProgress(cnstAWAITDEL)
+        Else
+            cMsgBoxOK("Ok", "There was an Error Updating the Item Status.", "Error", False, False)
+        End If
         'Update the items in the list view
         GetOrdDetail(myOrderNo)
 
-        tRefresh.Enabled = True
-        tRefreshItems.Enabled = True
+        tRefresh.Enabled = Not chkHoldRef.Checked
+        tRefreshItems.Enabled = Not chkHoldRef.Checked
 
         CalcAssembledUnits()
     End Sub
@@ -277,6 +290,7 @@ Partial Public Class frmFactOrders2SF
         Dim i As Short
         Dim myRESP As Long
         Dim strSYSID As String
+        Dim blLineFailed As Boolean = False
         myRESP = cMsgBox("Yes", "No", "Change All Items Status to Despatched?", "Confirm Change", False, False)
         If myRESP <> vbOK Then Exit Sub
 
@@ -290,7 +304,7 @@ Partial Public Class frmFactOrders2SF
         For i = 0 To (lviewItems.Items.Count - 1)
             Try
                 strSYSID = lviewItems.Items(i).SubItems(14).Text
-                UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstDESPATCHED, "SYSID=" & strSYSID)
+                UpdateData("s3ORDERDETAIL", "sDETPROG", cnstDESPATCHED, "SYSID=" & strSYSID)
                 ' Lines whose sTFITEMID points at this line are despatched together with it.
                 UpdateData("s3ORDERDETAIL", "sDETPROG", cnstDESPATCHED, "sTFITEMID=" & strSYSID)
                 lviewItems.Items(i).SubItems(15).Text = cnstDESPATCHED
@@ -305,10 +319,12 @@ Partial Public Class frmFactOrders2SF
                     lviewItems.Items(i).BackColor = Color.DeepSkyBlue
                 End If
             Catch ex As Exception
+                blLineFailed = True
             End Try
 
         Next
 
+        If blLineFailed = False Then
         'stock delivery process
         BackFlushItem("sORDERID=" & myOrderNo.ToString, myDad, "SO DELIVERY")
 
@@ -316,11 +332,14 @@ Partial Public Class frmFactOrders2SF
         UpdateData("s3ORDERDETAIL", "sBFLUSH", "'True'", "sORDERID=" & myOrderNo.ToString & " AND ISNULL(sEXPLODED,'False')='False'")
 
         UpdateOrderProgress(cnstDESPATCHED)
+        Else
+            cMsgBoxOK("Ok", "One or more items could not be updated. Stock and order status were not changed.", "Status Problem", False, False)
+        End If
         'Update the items in the list view
         GetOrdDetail(myOrderNo)
 
-        tRefresh.Enabled = True
-        tRefreshItems.Enabled = True
+        tRefresh.Enabled = Not chkHoldRef.Checked
+        tRefreshItems.Enabled = Not chkHoldRef.Checked
 
         CalcAssembledUnits()
 
@@ -333,6 +352,7 @@ Partial Public Class frmFactOrders2SF
         Dim myRESP As Long
         Dim blhasinvorbelow As Boolean
         Dim intCurrProg As Integer
+        Dim blLineFailed As Boolean = False
         blhasinvorbelow = False
         intCurrProg = GetID("ORDPROGRESS", "s3ORDERS", "SYSID=" & myOrderNo.ToString, myDad)
         ' The bulk change is allowed only once the order's progress is cnstINVOICED or higher.
@@ -349,7 +369,7 @@ Partial Public Class frmFactOrders2SF
             tRefreshItems.Enabled = False
             For i = 0 To (lviewItems.Items.Count - 1)
                 Try
-                    UpdateTable("s3ORDERDETAIL", "sDETPROG", cnstDELNOTSIGNED, "SYSID=" & lviewItems.Items(i).SubItems(14).Text)
+                    UpdateData("s3ORDERDETAIL", "sDETPROG", cnstDELNOTSIGNED, "SYSID=" & lviewItems.Items(i).SubItems(14).Text)
                     lviewItems.Items(i).SubItems(15).Text = cnstDELNOTSIGNED
                     lviewItems.Items(i).ForeColor = Color.White
                     lviewItems.Items(i).BackColor = Color.CornflowerBlue
@@ -362,8 +382,10 @@ Partial Public Class frmFactOrders2SF
                         lviewItems.Items(i).BackColor = Color.CornflowerBlue
                     End If
                 Catch ex As Exception
+                    blLineFailed = True
                 End Try
             Next
+            If blLineFailed = False Then
             '---DESPATCH POPULATE <<<<<
             SetStockLevels(myOrderNo.ToString, "")
 
@@ -373,10 +395,13 @@ Partial Public Class frmFactOrders2SF
             ' Line progress becomes delivered-not-signed, but the order's ORDSTATUS is set to
             ' cnstDELIVERED.
             UpdateData("s3ORDERS", "ORDSTATUS", cnstDELIVERED, "SYSID=" & myOrderNo.ToString)
+            Else
+                cMsgBoxOK("Ok", "One or more items could not be updated. Stock and order status were not changed.", "Status Problem", False, False)
+            End If
             'Update the items in the list view
             GetOrdDetail(myOrderNo)
-            tRefresh.Enabled = True
-            tRefreshItems.Enabled = True
+            tRefresh.Enabled = Not chkHoldRef.Checked
+            tRefreshItems.Enabled = Not chkHoldRef.Checked
             CalcAssembledUnits()
             Cursor.Current = Cursors.Default
         Else
