@@ -31,6 +31,7 @@ Partial Public Class frmFactOrders2SF
         Dim myFormEl As frmBellerophon
         myFormEl = myDad
         Dim STYPE As String = ""
+        Dim bHasLevel As Boolean
 
         Dim rsTmp As New Recordset
         rsTmp.ActiveConnection = myDad.myConnection
@@ -80,6 +81,7 @@ Partial Public Class frmFactOrders2SF
                                     Do While Not rsGetCONLYBOM.EOF
                                         sSQL = "SELECT * FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & rsGetCONLYBOM.Fields("bSTOCKID").Value.ToString & " AND sRANGEID=" & rsGetRanges.Fields("sRANGE").Value.ToString
                                         rsTmp.Open(sSQL)
+                                        bHasLevel = Not rsTmp.EOF
 
                                         If rsTmp.EOF = False Then
                                             rsTmp.MoveFirst()
@@ -110,7 +112,9 @@ Partial Public Class frmFactOrders2SF
                                             lNewAlloc = lOrigAlloc - lRangeID
                                         End If
 
-                                        logTransaction(rsGetCONLYBOM.Fields("bSTOCKID").Value, rsGetRanges.Fields("sRANGE").Value, lTranType, myDad, myOrderNo.ToString, lOrigCurrent, lCurrent, lOrigAlloc, lNewAlloc, lOrigOnOrder, lNewOnOrder, lOrigUnAlloc, lNewUnAlloc, lRangeID, "")
+                                        If bHasLevel Then
+                                            logTransaction(rsGetCONLYBOM.Fields("bSTOCKID").Value, rsGetRanges.Fields("sRANGE").Value, lTranType, myDad, myOrderNo.ToString, lOrigCurrent, lCurrent, lOrigAlloc, lNewAlloc, lOrigOnOrder, lNewOnOrder, lOrigUnAlloc, lNewUnAlloc, lRangeID, "")
+                                        End If
 
                                         rsGetCONLYBOM.MoveNext()
                                     Loop
@@ -148,6 +152,10 @@ Partial Public Class frmFactOrders2SF
             crReportDocument.PrintToPrinter(1, True, 0, 0)
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Printing the Factory Order.", "Error", False, False)
+            printOrderFnc = "There was an Error Printing the Factory Order."
+        Finally
+            frmCRView.crRPT.ReportSource = Nothing
+            frmCRView.Dispose()
         End Try
         btnPrintFactOrd.Enabled = True
     End Function
@@ -158,6 +166,7 @@ Partial Public Class frmFactOrders2SF
         Dim crReportDocument As ReportDocument
         Dim actOrderID As String
         Dim lOrderID As Long
+        Dim bFailed As Boolean = False
 
         Dim iCount As Integer = lviewFactOrders.Items.Count
         i = 0
@@ -172,9 +181,9 @@ Partial Public Class frmFactOrders2SF
                 orderID = lviewFactOrders.Items(i).SubItems(0).Text
                 actOrderID = orderID.Remove(0, 2)
                 lOrderID = Convert.ToInt64(actOrderID)
-                printOrderFnc(lOrderID, crReportDocument)
+                If printOrderFnc(lOrderID, crReportDocument) <> "" Then bFailed = True
             Next
-            cMsgBoxOK("Ok", "The Orders were Printed.", "Success", False, False)
+            If Not bFailed Then cMsgBoxOK("Ok", "The Orders were Printed.", "Success", False, False)
 
         End If
 
