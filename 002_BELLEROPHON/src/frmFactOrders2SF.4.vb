@@ -309,6 +309,7 @@ Partial Public Class frmFactOrders2SF
 
             ordResult.Close()
         Catch ex As Exception
+            If ordResult.State = ObjectStateEnum.adStateOpen Then ordResult.Close()
             cMsgBoxOK("Ok", "Error Populating the Factory Order List.", "Error", False, False)
         End Try
     End Sub
@@ -338,6 +339,8 @@ Partial Public Class frmFactOrders2SF
 
         Catch ex As Exception
 
+        Finally
+            If ITNumRS.State = ObjectStateEnum.adStateOpen Then ITNumRS.Close()
         End Try
         Return TaggedCount
     End Function
