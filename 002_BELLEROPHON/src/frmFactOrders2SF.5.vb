@@ -122,6 +122,7 @@ Partial Public Class frmFactOrders2SF
             ' rs is opened again for the delivery address, so it has to be closed here first.
             rs.Close()
         Catch ex As Exception
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             s3GBCode.cMsgBoxOK("Ok", "Error Retrieving the Customer Information.", "Error", False, False)
         End Try
 
@@ -187,6 +188,7 @@ Partial Public Class frmFactOrders2SF
             End If
             rsOrd.Close()
         Catch ex As Exception
+            If rsOrd.State = ADODB.ObjectStateEnum.adStateOpen Then rsOrd.Close()
             s3GBCode.cMsgBoxOK("Ok", "Error Retrieving the Main Order Information.", "Error", False, False)
         End Try
 
