@@ -119,8 +119,7 @@ Partial Public Class frmFactOrders2SF
                 ' matches.
                 myColor = System.Drawing.Color.Red
                 myBgColor = System.Drawing.Color.MistyRose
-                ' myTagged is reset only here, per parent row. Child rows therefore keep "Yes"
-                ' once the parent or an earlier sibling was tagged.
+                ' myTagged is reset here for each parent row and again for each child row.
                 myTagged = ""
 
                 ' QTY must be non-null and fit in a Short (up to 32767), or CShort throws.
@@ -258,7 +257,7 @@ Partial Public Class frmFactOrders2SF
 
                 strSQL += "FROM s3ORDERDECORENDHAND RIGHT OUTER JOIN "
                 strSQL += "s3ORDERHANDING INNER JOIN "
-                strSQL += "s3BILLOFMATERIALS ON s3ORDERHANDING.SYSID = s3BILLOFMATERIALS.bHANDING RIGHT OUTER JOIN "
+                strSQL += "(SELECT bSTOCKID, MIN(bHANDING) AS bHANDING FROM s3BILLOFMATERIALS GROUP BY bSTOCKID) AS s3BILLOFMATERIALS ON s3ORDERHANDING.SYSID = s3BILLOFMATERIALS.bHANDING RIGHT OUTER JOIN "
                 strSQL += "s3ORDERDETAIL ON s3BILLOFMATERIALS.bSTOCKID = s3ORDERDETAIL.sITEM LEFT OUTER JOIN "
                 strSQL += "s3STOCKDESCRIPTION ON s3ORDERDETAIL.sDRAWER = s3STOCKDESCRIPTION.sSTOCKID LEFT OUTER JOIN "
                 strSQL += "s3STOCKSTRUCTURE ON s3ORDERDETAIL.sITEM = s3STOCKSTRUCTURE.sSTOCKID LEFT OUTER JOIN "
@@ -284,6 +283,7 @@ Partial Public Class frmFactOrders2SF
 
                         myColor = System.Drawing.Color.Red
                         myBgColor = System.Drawing.Color.MistyRose
+                        myTagged = ""
 
                         myQty = CShort(rsitem2.Fields("QTY").Value)
                         If rsitem2.Fields("DETPROG").Value < s3GBCode.cnstPICKED Then
@@ -399,6 +399,7 @@ Partial Public Class frmFactOrders2SF
                         ' The smaller font is what sets child rows apart visually besides the
                         ' arrow column.
                         ListItem2.Font = lblfont2.Font
+                        ListItem2.Group = ListItem.Group
                         lviewItems.Items.Add(ListItem2)
                         rsitem2.MoveNext()
                     End While
