@@ -83,7 +83,7 @@ Partial Public Class frmFactOrders2SF
                 myRecordset.Close()
 
             Catch ex As Exception
-
+                txtItemNotes.Text = ""
             End Try
         End If
 
