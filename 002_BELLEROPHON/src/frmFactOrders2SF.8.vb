@@ -121,7 +121,7 @@ Partial Public Class frmFactOrders2SF
                                     ' The handing comes from the BOM link between the item and the
                                     ' child. When that gives no code, the order line's own handing
                                     ' code is used instead.
-                                    If myCurhandcode = "" Then
+                                    If myCurhandcode = "" And Not IsDBNull(rsCNT.Fields("hCODE").Value) Then
                                         myCurhandcode = rsCNT.Fields("hCODE").Value
                                     End If
 
@@ -305,7 +305,16 @@ Partial Public Class frmFactOrders2SF
                 doc.Print()
             End If
         Catch ex As Exception
-            doc.Print()
+            Try
+                doc.PrinterSettings.PrinterName = myPD.PrinterSettings.PrinterName
+                myPrintDown = 10
+                myPrintStart = 0
+                myPrintMorePages = False
+                myPrintPageNo = 1
+                doc.Print()
+            Catch ex2 As Exception
+                cMsgBoxOK("Ok", "There was an Error Printing the Bar Codes.", "Error", False, False)
+            End Try
         End Try
 
     End Sub
@@ -416,6 +425,7 @@ Partial Public Class frmFactOrders2SF
 
             Dim myOrdProgNo As String
             Try
+                myOrderNo = ""
                 myOrdProgNo = GetID("ORDPROGRESS", "s3ORDERS", "SYSID=" & myOederNo.ToString, myDad)
                 myOrderNo = GetText("oDESCRIPTION", "s3ORDERPROGRESS", "SYSID=" & myOrdProgNo, myDad)
             Catch ex As Exception
@@ -470,7 +480,7 @@ Partial Public Class frmFactOrders2SF
 
             ' Fourteen labels fit a page. Each label moves down 1+4+4+4+2+4 = 19 mm, and labels
             ' start at 20 mm after the header, so 20 + 14*19 = 286 mm on a 297 mm A4 sheet.
-            If myLineCN = 14 Then
+            If myLineCN = 14 And myExpCnt < StartIndex Then
                 myPrintMorePages = True
                 myPrintPageNo = myPrintPageNo + 1
                 Exit For
@@ -580,6 +590,7 @@ Partial Public Class frmFactOrders2SF
             'True = PO has Door Purchases on it.
             myReturn = True
         End If
+        rsPOL.Close()
         Return myReturn
     End Function
 
