@@ -262,12 +262,13 @@ Partial Public Class frmFactOrders2SF
                 myOleCmd.Parameters.AddWithValue("@SYSID", lviewItems.SelectedItems(0).SubItems(14).Text)
                 myOleCmd.Connection = myD.myOleConnection
                 myOleCmd.ExecuteScalar()
-                ' The cell text changes only if the UPDATE succeeds. A failure is swallowed and
-                ' the colouring and order progress below still run.
+                ' The cell text changes only if the UPDATE succeeds. A failure leaves the item,
+                ' its colouring and the order progress as they were.
                 lviewItems.SelectedItems(0).SubItems(15).Text = myProgID
 
             Catch ex As Exception
-
+                s3GBCode.cMsgBoxOK("Ok", "The Item Status could not be changed.", "Change Item Status", False, False)
+                Exit Sub
             End Try
             ' The back colour shows the item's progress. The text is white by default, black when
             ' column 13 is "Yes", and dark blue when column 17 is "False". The column 17 check
@@ -480,7 +481,11 @@ Partial Public Class frmFactOrders2SF
                 End If
 
             Catch ex As Exception
-                pd.Print()
+                Try
+                    pd.Print()
+                Catch
+                    s3GBCode.cMsgBoxOK("Ok", "The label could not be printed.", "Print Label", False, False)
+                End Try
 
             End Try
         Else
@@ -500,7 +505,11 @@ Partial Public Class frmFactOrders2SF
                 End If
 
             Catch ex As Exception
-                pd2.Print()
+                Try
+                    pd2.Print()
+                Catch
+                    s3GBCode.cMsgBoxOK("Ok", "The label could not be printed.", "Print Label", False, False)
+                End Try
             End Try
 
         End If
