@@ -72,12 +72,12 @@ Partial Public Class frmGoodsIn
                 Dim SQL1 As New OleDb.OleDbCommand
                 SQL1.Connection = myDad.myOleConnection
 
-                SQL1.CommandText = "INSERT INTO s3DISPATCHNOTES (SYSID,DISPNO,RECBY,RECDATE,RECTIME,SUPPLIER)" _
-                & " VALUES (" & s3GBCode.GetNewSeed(myDad).ToString & ",'" & s3GBCode.CheckString(tbDispatch.Text) _
-                & "'," & tbRecbySYSID.Text & ",'" & Format(dtpDate.Value, "MM/dd/yyyy") _
-                & "','" & Format(CDate(tbTime.Text), "HH:mm:ss") _
-                & "'," & tbSUPSYSID.Text & ")"
                 Try
+                    SQL1.CommandText = "INSERT INTO s3DISPATCHNOTES (SYSID,DISPNO,RECBY,RECDATE,RECTIME,SUPPLIER)" _
+                    & " VALUES (" & s3GBCode.GetNewSeed(myDad).ToString & ",'" & s3GBCode.CheckString(tbDispatch.Text) _
+                    & "'," & tbRecbySYSID.Text & ",'" & Format(dtpDate.Value, "MM/dd/yyyy") _
+                    & "','" & Format(CDate(tbTime.Text), "HH:mm:ss") _
+                    & "'," & tbSUPSYSID.Text & ")"
 
                     SQL1.ExecuteScalar()
                     s3GBCode.cMsgBoxOK("OK", "Created Note", "Create New Note", False, True)
@@ -87,6 +87,7 @@ Partial Public Class frmGoodsIn
                     tbRelPo.Text = ""
                     tbTime.Text = ""
                     tbSUPSYSID.Text = ""
+                    tbDISPNOTESYSID.Text = ""
                     Me.btnRefresh.PerformClick()
                     tbRecBy.BackColor = Color.LightGray
                     tbSup.BackColor = Color.LightGray
@@ -158,6 +159,8 @@ Partial Public Class frmGoodsIn
             LinkListRef()
         Catch ex As Exception
 
+        Finally
+            If myRst.State = ADODB.ObjectStateEnum.adStateOpen Then myRst.Close()
         End Try
     End Sub
 
@@ -191,6 +194,8 @@ Partial Public Class frmGoodsIn
             lblListHead.Text = lviewPOList.Items.Count.ToString & " Notes"
         Catch ex As Exception
 
+        Finally
+            If myRst.State = ADODB.ObjectStateEnum.adStateOpen Then myRst.Close()
         End Try
     End Sub
 
@@ -236,6 +241,8 @@ Partial Public Class frmGoodsIn
             Loop
         Catch ex As Exception
 
+        Finally
+            If myRst.State = ADODB.ObjectStateEnum.adStateOpen Then myRst.Close()
         End Try
         lblListHead.Text = lviewPOList.Items.Count.ToString & " Notes"
     End Sub
@@ -360,14 +367,14 @@ Partial Public Class frmGoodsIn
             ' sets up command
             Dim SQL1 As New OleDb.OleDbCommand
             SQL1.Connection = myDad.myOleConnection
-            SQL1.CommandText = "UPDATE s3DISPATCHNOTES SET DISPNO='" & s3GBCode.CheckString(tbDispatch.Text) _
-            & "',RECBY=" _
-             & tbRecbySYSID.Text _
-             & ",RECDATE='" & Format(dtpDate.Value, "MM/dd/yyyy") _
-             & "',RECTIME='" & Format(CDate(tbTime.Text), "HH:mm:ss") _
-             & "',SUPPLIER=" & tbSUPSYSID.Text _
-             & " WHERE SYSID=" & tbDISPNOTESYSID.Text
             Try
+                SQL1.CommandText = "UPDATE s3DISPATCHNOTES SET DISPNO='" & s3GBCode.CheckString(tbDispatch.Text) _
+                & "',RECBY=" _
+                 & tbRecbySYSID.Text _
+                 & ",RECDATE='" & Format(dtpDate.Value, "MM/dd/yyyy") _
+                 & "',RECTIME='" & Format(CDate(tbTime.Text), "HH:mm:ss") _
+                 & "',SUPPLIER=" & tbSUPSYSID.Text _
+                 & " WHERE SYSID=" & tbDISPNOTESYSID.Text
                 SQL1.ExecuteScalar()
                 s3GBCode.cMsgBoxOK("OK", "Updated Note", "Update Note", False, True)
                 tbSup.Text = ""
