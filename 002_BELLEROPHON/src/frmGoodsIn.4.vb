@@ -103,10 +103,10 @@ Partial Public Class frmGoodsIn
         myRec = OpenQuery("EXEC s3GETGRN ?", tbGRNID.Text)
         Dim lvi As ListViewItem
         Try
-            ' On an empty result MoveFirst fails before Clear runs. The error message shows and
-            ' the previous rows remain.
-            myRec.MoveFirst()
+            ' The list is cleared first. On an empty result MoveFirst then fails and the error
+            ' message shows.
             lvUpdate.Items.Clear()
+            myRec.MoveFirst()
             Do While Not myRec.EOF
                 If chOutstanding.Checked Then
                     ' With the outstanding box ticked, only lines with less received than ordered
@@ -145,6 +145,8 @@ Partial Public Class frmGoodsIn
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error in GRN", "Cannot update GRN", True, True)
 
+        Finally
+            If myRec.State = ObjectStateEnum.adStateOpen Then myRec.Close()
         End Try
     End Sub
 
@@ -218,6 +220,7 @@ Partial Public Class frmGoodsIn
                                 "ON  s3STOCKSUPPLIERS.sRANGECOSTID = s3STOCKRANGECOSTING.SYSID LEFT OUTER JOIN s3RANGES ON s3STOCKRANGECOSTING.sRANGEID = s3RANGES.SYSID " & _
                                 "WHERE s3STOCKRANGECOSTING.SYSID = ?"
 
+        If imageIDRec.State = ObjectStateEnum.adStateOpen Then imageIDRec.Close()
         imageIDRec = OpenQuery(imageIDSQL, imageID)
 
         Try
@@ -250,6 +253,9 @@ Partial Public Class frmGoodsIn
         gStation.DrawString("SUP CODE: " & sSUPPCODE, f1, System.Drawing.Brushes.Black, 2, 15)
         gStation.DrawString("SUP NAME: " & sCOMPANYNAME, f1, System.Drawing.Brushes.Black, 2, 20)
         gStation.DrawString("RANGE   : " & rRANGENAME, f1, System.Drawing.Brushes.Black, 2, 25)
+        f1.Dispose()
+        f2.Dispose()
+        symbol.Dispose()
     End Sub
 
     Private Sub PrintLabel()
@@ -469,7 +475,7 @@ Partial Public Class frmGoodsIn
     End Sub
     Private Sub btUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btUpdate.Click
 
-        If tbQTYREC.Text <> "" And tbQTY.Text <> "" Then
+        If IsNumeric(tbQTYREC.Text) And IsNumeric(tbQTY.Text) Then
             If cbReason.Visible = True And cbReason.Text = "" Then
                 cMsgBoxOK("OK", "Please select a reason.", "Cannot update line", True, True)
                 Exit Sub
