@@ -107,6 +107,10 @@ Partial Public Class frmGoodsIn
                 pRs.Close()
             Catch ex As System.Exception
 
+            Finally
+                If pRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+                    pRs.Close()
+                End If
             End Try
         End If
     End Sub
