@@ -29,7 +29,7 @@ Public Class frmHRAbsence
 
     ''' <summary>
     ''' Validation and saving happen here on close. Setting e.Cancel keeps the dialog open. An
-    ''' exception only shows a message and leaves e.Cancel unset, so the form still closes with OK.
+    ''' exception shows a message and sets e.Cancel, so the form stays open.
     ''' </summary>
     Private Sub frmHRAbsence_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
@@ -46,8 +46,8 @@ Public Class frmHRAbsence
 
                 If sType = "Add" Then
                     ' Finds an existing record for this staff member that covers either the new
-                    ' start instant or the new finish instant.
-                    myExecString = "SELECT SYSHRSTAFFATTENDANCE FROM agHRSTAFFATTENDANCE WHERE ((dSTART<='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "') OR (dSTART<='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "')) AND sSTAFFID=?"
+                    ' start instant or the new finish instant, or lies wholly inside the new range.
+                    myExecString = "SELECT SYSHRSTAFFATTENDANCE FROM agHRSTAFFATTENDANCE WHERE ((dSTART<='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "') OR (dSTART<='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "') OR (dSTART>='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND<='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "')) AND sSTAFFID=?"
                     myExec.CommandText = myExecString
                     myExec.Connection = myDad.myOleConnection
                     myExec.Parameters.Clear()
@@ -66,10 +66,10 @@ Public Class frmHRAbsence
                 Else
                     Dim sShortType As String = ""
                     If sType = "Edit" Then
-                        ' An edit deletes every record for this staff member covering the new
+                        ' An edit deletes every record for this staff member covering the original
                         ' start or finish, then inserts a fresh row below. The delete must run
                         ' before the insert.
-                        myExecString = "DELETE FROM agHRSTAFFATTENDANCE WHERE  ((dSTART<='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dStartCheck, "MM/dd/yyyy HH:mm:ss") & "') OR (dSTART<='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dFinishCheck, "MM/dd/yyyy HH:mm:ss") & "')) AND sSTAFFID=?"
+                        myExecString = "DELETE FROM agHRSTAFFATTENDANCE WHERE  ((dSTART<='" & Format(dStart, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dStart, "MM/dd/yyyy HH:mm:ss") & "') OR (dSTART<='" & Format(dFinish, "MM/dd/yyyy HH:mm:ss") & "' AND dEND>='" & Format(dFinish, "MM/dd/yyyy HH:mm:ss") & "')) AND sSTAFFID=?"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
                         myExec.Parameters.Clear()
@@ -179,6 +179,7 @@ Public Class frmHRAbsence
                 Else
                     s3GBCode.cMsgBoxOK("OK", "There was an error adding the absence.", "Error", False, False)
                 End If
+                e.Cancel = True
 
             End Try
         End If
@@ -196,9 +197,10 @@ Public Class frmHRAbsence
 
         ' Calendar rows are taken as one row per month, in month order. Mid(…, 4, 7) keeps
         ' "MM/yyyy", e.g. "05/08/2008 09:00:00" gives "08/2008", compared as 01/08/2008. The loop
-        ' stops at the first row whose month is not before the start month.
-        While CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr).Item("Date").ToString, 4, 7)) < CDate("01/" & Mid(dGetStart.ToString, 4, 7)) And CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr2).Item("Date").ToString, 4, 7)) < CDate("01/" & Mid(dGetFinish.ToString, 4, 7))
-            If CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr).Item("Date").ToString, 4, 7)) <= CDate("01/" & Mid(dGetStart.ToString, 4, 7)) Then ctr = ctr + 1
+        ' stops once ctr is at the start month row and ctr2 at the finish month row, or at the
+        ' last row.
+        While ctr2 < myMum.gridviewCalendar.RowCount - 1 And (CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr).Item("Date").ToString, 4, 7)) < CDate("01/" & Mid(dGetStart.ToString, 4, 7)) Or CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr2).Item("Date").ToString, 4, 7)) < CDate("01/" & Mid(dGetFinish.ToString, 4, 7)))
+            If CDate("01/" & Mid(myMum.gridviewCalendar.GetDataRow(ctr).Item("Date").ToString, 4, 7)) < CDate("01/" & Mid(dGetStart.ToString, 4, 7)) Then ctr = ctr + 1
             ctr2 = ctr2 + 1
         End While
 
@@ -207,8 +209,9 @@ Public Class frmHRAbsence
             ctr3 = 1
             Do
                 ' Day columns are numbered 1 to 31, so the column index is the day of the month.
-                ' IsDate skips days the month lacks, such as 31 in a 30-day month.
-                If IsDate(ctr3.ToString & Mid(dRow.Item("Date").ToString, 3, 7)) Then
+                ' IsDate skips days the month lacks, such as 31 in a 30-day month, and year-marker
+                ' rows are skipped.
+                If dRow.Item("IsNewYear") = False And IsDate(ctr3.ToString & Mid(dRow.Item("Date").ToString, 3, 8)) Then
                     ' Only dates are compared; times are dropped. For example, 05/08 to 07/08
                     ' collects columns 5, 6 and 7 of the August row.
                     If CDate(ctr3.ToString & Mid(Format(dRow.Item("Date"), "dd/MM/yyyy"), 3)) >= CDate(Format(dGetStart, "dd/MM/yyyy")) And CDate(ctr3.ToString & Mid(Format(dRow.Item("Date"), "dd/MM/yyyy"), 3)) <= CDate(Format(dGetFinish, "dd/MM/yyyy")) Then
@@ -287,7 +290,7 @@ Public Class frmHRAbsence
                 If objTIME2 Is DBNull.Value Or objTIME2 Is Nothing Then Me.chkHalfDayStart.Visible = False Else Me.chkHalfDayStart.Visible = (CDate(Format(Me.dateStart.DateTime, "dd/MM/yyyy") & " " & Format(Me.timeStart.Time, "HH:mm:ss")) > CDate(Format(Me.dateStart.DateTime, "dd/MM/yyyy") & " " & Mid(objTIME2.ToString, 11)))
 
 
-                myExecString = "SELECT d" & UCase(Mid(dateStart.DateTime.DayOfWeek.ToString, 1, 3)) & "FIN FROM agHRSTAFFHOURS WHERE sSTAFFID=? AND iWEEK=" & myMum.GetStaffWeek(myMum.gridViewStaff.GetDataRow(myMum.gridViewStaff.FocusedRowHandle)("StaffID"), Me.dateStart.DateTime).ToString
+                myExecString = "SELECT d" & UCase(Mid(dateFinish.DateTime.DayOfWeek.ToString, 1, 3)) & "FIN FROM agHRSTAFFHOURS WHERE sSTAFFID=? AND iWEEK=" & myMum.GetStaffWeek(myMum.gridViewStaff.GetDataRow(myMum.gridViewStaff.FocusedRowHandle)("StaffID"), Me.dateFinish.DateTime).ToString
                 myExec.CommandText = myExecString
                 myExec.Connection = myDad.myOleConnection
                 myExec.Parameters.Clear()
