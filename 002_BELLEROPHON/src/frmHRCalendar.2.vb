@@ -82,13 +82,16 @@ Partial Public Class frmHRCalendar
             cmdFill.CommandText = sSQL
             cmdFill.Connection = myDad.myOleConnection
             myReader = cmdFill.ExecuteReader
+            Try
             While myReader.Read
                 ' If a staff row has a null forename or surname, NAME is null and CStr throws. The
                 ' Catch then also skips the division and department lists.
                 Dim newFilterValue As New FilterValue(CStr(myReader("NAME")), CStr(myReader("SYSID")))
                 comboStaff.Properties.Items.Add(newFilterValue)
             End While
-            myReader.Close()
+            Finally
+                myReader.Close()
+            End Try
 
             'Division
             sSQL = "SELECT DISTINCT DIVISION FROM s3STAFF WHERE DIVISION IS NOT NULL ORDER BY DIVISION"
@@ -134,6 +137,7 @@ Partial Public Class frmHRCalendar
         frmDetail.Visible = True
         frmDetail.Visible = False   ' (in no parent: unseen, as on Windows)
         frmDetail.XtraTabControl1.SelectedTabPage = frmDetail.XtraTabPage2
+        frmDetail.Dispose()
     End Sub
 
     Private Sub SelectTabPage(ByVal myTabControl As DevExpress.XtraTab.XtraTabControl, ByVal myTabText As String)
@@ -285,6 +289,7 @@ Partial Public Class frmHRCalendar
         cmdFill.Parameters.AddWithValue("@sSTAFFID", If(StaffID, ""))
         cmdFill.Connection = myDad.myOleConnection
         myReader = cmdFill.ExecuteReader
+        Try
         While myReader.Read
             ' An sTYPE not listed below leaves fill empty, so its days are written as blank.
             Dim fill As String = ""
@@ -305,7 +310,7 @@ Partial Public Class frmHRCalendar
             ' This expands a record day by day from dSTART to dEND inclusive and stops at the
             ' upper bound of the range. Dates from the 30th to the 2nd of the next month mark 4
             ' days.
-            While CDate(myReader("dSTART")).AddDays(iAloop) <= CDate(myReader("dEND")) And myReader("dSTART").AddDays(iAloop) < CDate(CDate(Me.gridviewCalendar.GetDataRow(Me.gridviewCalendar.RowCount - 1).Item("Date")).AddMonths(1).Month.ToString & "/01/" & CDate(Me.gridviewCalendar.GetDataRow(Me.gridviewCalendar.RowCount - 1).Item("Date")).AddMonths(1).Year.ToString)
+            While CDate(myReader("dSTART")).AddDays(iAloop) <= CDate(myReader("dEND")) And myReader("dSTART").AddDays(iAloop) < New Date(CDate(Me.gridviewCalendar.GetDataRow(Me.gridviewCalendar.RowCount - 1).Item("Date")).AddMonths(1).Year, CDate(Me.gridviewCalendar.GetDataRow(Me.gridviewCalendar.RowCount - 1).Item("Date")).AddMonths(1).Month, 1)
 
                 For iRown = 0 To Me.gridviewCalendar.RowCount - 1
                     ' Records for '-1' match on month only, so they mark that month in every year
@@ -332,7 +337,9 @@ Partial Public Class frmHRCalendar
                 iAloop += 1
             End While
         End While
-        myReader.Close()
+        Finally
+            myReader.Close()
+        End Try
     End Sub
 #End Region
     ''' <summary>
@@ -408,13 +415,13 @@ Partial Public Class frmHRCalendar
             dblHolEntitlement = FixNullDbl(FCmd.ExecuteScalar)
             lblEntitle.Text = "Holiday Entitlement: " & dblHolEntitlement.ToString
 
-            ' The remainder is the entitlement minus all five totals, not only holiday, and it is
-            ' shown as 0 when the totals exceed it. An entitlement of 25 with 10 holiday and 3.5
-            ' illness leaves 11.5.
-            If dblIllDays + dblHolDays + dblTrainingDays + dblBHDays + dblUNDays > dblHolEntitlement Then
+            ' The remainder is the entitlement minus the holiday total only, and it is
+            ' shown as 0 when that total exceeds it. An entitlement of 25 with 10 holiday and 3.5
+            ' illness leaves 15.
+            If dblHolDays > dblHolEntitlement Then
                 lblEntitleRemain.Text = "Holiday Entitlement Remaining: 0"
             Else
-                lblEntitleRemain.Text = "Holiday Entitlement Remaining: " & (dblHolEntitlement - (dblIllDays + dblHolDays + dblTrainingDays + dblBHDays + dblUNDays)).ToString
+                lblEntitleRemain.Text = "Holiday Entitlement Remaining: " & (dblHolEntitlement - dblHolDays).ToString
             End If
 
         Catch ex As Exception
