@@ -116,7 +116,7 @@ Partial Public Class frmHRCalendar
                         ' on 20/06 begins 20/06/2010. The end keeps the entry's span in years
                         ' through DateDiff.
                         If CDate(dStart.Day.ToString & "/" & dStart.Month.ToString & "/" & CDate(lastAttend).Year.ToString) < CDate(lastAttend) Then
-                            dEnd = CDate(dEnd.Day.ToString & "/" & dEnd.Month.ToString & "/" & CDate(lastAttend).AddYears(DateDiff(DateInterval.Year, dStart, dEnd)).Year.ToString)
+                            dEnd = CDate(dEnd.Day.ToString & "/" & dEnd.Month.ToString & "/" & CDate(lastAttend).AddYears(1 + DateDiff(DateInterval.Year, dStart, dEnd)).Year.ToString)
                             dStart = CDate(dStart.Day.ToString & "/" & dStart.Month.ToString & "/" & CDate(lastAttend).AddYears(1).Year.ToString)
                         Else
                             dEnd = CDate(dEnd.Day.ToString & "/" & dEnd.Month.ToString & "/" & CDate(lastAttend).AddYears(DateDiff(DateInterval.Year, dStart, dEnd)).Year.ToString)
@@ -270,12 +270,12 @@ Partial Public Class frmHRCalendar
 
                     End If
                 Else
-                    ' The type is read from the focused cell rather than e's cell. The text shows
+                    ' The type is read from the cell being drawn. The text shows
                     ' white only when that type's box is ticked, or when the code is not one of
                     ' the listed types.
                     Dim b2 As Boolean = True
                     Dim str As String
-                    str = gridviewCalendar.GetDataRow(gridviewCalendar.FocusedRowHandle).Item(gridviewCalendar.FocusedColumn.AbsoluteIndex).ToString
+                    str = gridviewCalendar.GetDataRow(e.RowHandle).Item(e.Column.AbsoluteIndex).ToString
 
                     Select Case str
                         Case "UN"
