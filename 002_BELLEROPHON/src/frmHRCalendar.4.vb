@@ -47,11 +47,9 @@ Partial Public Class frmHRCalendar
                     e.Info.DisplayText = "November"
                     myPrevMonth = "November"
                 Case 12
-                    ' Each December row is followed by an IsNewYear marker row. When the month
-                    ' drawn just before was December, this row is the marker and shows the
-                    ' following year in bold. This depends on indicators being drawn top to
-                    ' bottom.
-                    If s3GBCode.FixNull(myPrevMonth) = "December" Then
+                    ' Each December row is followed by an IsNewYear marker row. A row flagged
+                    ' IsNewYear is the marker and shows the following year in bold.
+                    If gridviewCalendar.GetDataRow(e.RowHandle)("IsNewYear") = True Then
                         e.Info.DisplayText = (CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Year + 1).ToString()
                         e.Info.Appearance.Font = New System.Drawing.Font(e.Info.Appearance.Font.FontFamily.Name, e.Info.Appearance.Font.Size + 1, FontStyle.Bold, GraphicsUnit.Point)
                     Else
@@ -432,9 +430,9 @@ Partial Public Class frmHRCalendar
     End Sub
 
     Private Sub EditAbsenceToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditAbsenceToolStripMenuItem.Click
+        Dim rsGeneral As New ADODB.Recordset
         Try
             Dim dDate As Date
-            Dim rsGeneral As New ADODB.Recordset
 
             ' The focused column's caption is the day number, and it replaces the first two
             ' characters of the row date.
@@ -460,6 +458,8 @@ Partial Public Class frmHRCalendar
             rsGeneral.Close()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "There was an error retrieving the staff attendance information.", "Error", False, False)
+        Finally
+            If (rsGeneral.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsGeneral.Close()
         End Try
     End Sub
 
@@ -539,12 +539,11 @@ Partial Public Class frmHRCalendar
                 myDivisor = myDays / 7
 
                 If WeeksInIt <> 0 Then
-                    ' The week is the whole weeks modulo the rota length, and the next line
-                    ' maps 0 to the last week. With 3 rows: 21 days gives 3 - 3*1 = 0, so week
-                    ' 3; 7 days gives week 1; -7 days gives -1 - 3*(-1) = 2. A week-1 start
-                    ' that is not a Monday leaves a fraction, which is rounded on assignment
-                    ' to Integer.
-                    myWeek = myDivisor - (WeeksInIt * Floor(myDivisor / WeeksInIt))
+                    ' The week is the whole weeks modulo the rota length, plus one. With 3
+                    ' rows: 0 days gives week 1; 21 days gives 3 - 3*1 + 1 = 1; 7 days gives
+                    ' week 2; -7 days gives -1 - 3*(-1) + 1 = 3. A week-1 start that is not a
+                    ' Monday leaves a fraction, which is rounded first.
+                    myWeek = Round(myDivisor) - (WeeksInIt * Floor(Round(myDivisor) / WeeksInIt)) + 1
                 Else
                     myWeek = 0
                 End If
