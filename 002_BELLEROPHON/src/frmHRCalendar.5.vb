@@ -82,8 +82,27 @@ Partial Public Class frmHRCalendar
         For iAloop = 0 To selectedCells.Length - 1
             Dim selectedCell As DevExpress.XtraGrid.Views.Base.GridCell = selectedCells(iAloop)
 
-            ' The cell is added before the range check so that the cell closing a range is part of
-            ' its list.
+            ' Builds a day string from the column caption (the day number) plus characters 3 to 10
+            ' of the row date as dd/MM/yyyy, which is "/MM/yyyy". Caption "7" with a row date of
+            ' 01/03/yyyy gives "7/03/yyyy". The string is then parsed into a Date with the current
+            ' culture's date settings.
+            newAbsenceCurrentDate = (selectedCell.Column.Caption + Mid(Format(tableCalendar.Rows(selectedCell.RowHandle).Item("Date"), "dd/MM/yyyy"), 3, 8))
+
+            ' Closes the open range on the previous cell when this cell is not exactly one day
+            ' after it; this cell then opens the next range.
+            If newAbsenceFromDate <> Nothing AndAlso newAbsenceOldDate.AddDays(1) <> newAbsenceCurrentDate Then
+                newAbsenceToDate = newAbsenceOldDate
+
+                'time to show the absence DialogBox
+                ShowAbsenceDialog(newAbsenceFromDate, newAbsenceToDate, newAbsenceSplit, newAbsenceListOfDates, "Add")
+
+                'reset variables
+                newAbsenceFromDate = Nothing
+                newAbsenceSplit = False
+                newAbsenceListOfDates.Clear()
+            End If
+
+            ' The cell is added to the list of the range it belongs to.
             newAbsenceListOfDates.Add(selectedCell)
 
             ' A cell holding any code other than IN or WS flags the range as overlapping an
@@ -94,13 +113,6 @@ Partial Public Class frmHRCalendar
                 End If
             End If
 
-            ' Builds a day string from the column caption (the day number) plus characters 3 to 10
-            ' of the row date as dd/MM/yyyy, which is "/MM/yyyy". Caption "7" with a row date of
-            ' 01/03/yyyy gives "7/03/yyyy". The string is then parsed into a Date with the current
-            ' culture's date settings.
-            newAbsenceCurrentDate = (selectedCell.Column.Caption + Mid(Format(tableCalendar.Rows(selectedCell.RowHandle).Item("Date"), "dd/MM/yyyy"), 3, 8))
-
-
             ' A reset start date equals Nothing, so this cell opens a new range. The old date is
             ' set one day earlier so that this first cell counts as consecutive.
             If newAbsenceFromDate = Nothing Then
@@ -108,9 +120,8 @@ Partial Public Class frmHRCalendar
                 newAbsenceOldDate = newAbsenceFromDate.AddDays(-1) 'set a yesterday date
             End If
 
-            ' Closes the range when this cell is not exactly one day after the previous cell, or
-            ' when it is the last selected cell.
-            If newAbsenceOldDate.AddDays(1) <> newAbsenceCurrentDate Or iAloop = selectedCells.Length - 1 Then
+            ' Closes the range when this is the last selected cell.
+            If iAloop = selectedCells.Length - 1 Then
                 newAbsenceToDate = newAbsenceCurrentDate
 
                 'time to show the absence DialogBox
@@ -119,6 +130,7 @@ Partial Public Class frmHRCalendar
 
                 'reset variables
                 newAbsenceFromDate = Nothing
+                newAbsenceSplit = False
                 newAbsenceListOfDates.Clear()
             End If
 
