@@ -55,8 +55,9 @@ Public Class frmHRCorr
              New DevExpress.XtraGrid.Columns.GridColumnSortInfo(gridviewLetters.Columns("sDESC"), DevExpress.Data.ColumnSortOrder.Descending)}, 1)
 
             ' DO EXPAND
-            For iAloop = (0 - gridviewLetters.GroupCount) - 1 To -1
-                Dim myRow As System.Data.DataRow = gridviewLetters.GetDataRow(iAloop)
+            iAloop = -1
+            Do While gridviewLetters.IsValidRowHandle(iAloop)
+                Dim myRow As System.Data.DataRow = gridviewLetters.GetDataRow(gridviewLetters.GetDataRowHandleByGroupRowHandle(iAloop))
 
                 If myRow IsNot Nothing Then
                     If FixNull(myRow("Group")) = "" Then
@@ -64,7 +65,8 @@ Public Class frmHRCorr
                     End If
                 End If
 
-            Next iAloop
+                iAloop -= 1
+            Loop
         Catch ex As Exception
             cMsgBoxOK("OK", "Error Populating Documents", "Error", False, False)
         End Try
@@ -133,6 +135,7 @@ Public Class frmHRCorr
         ' This must be set before any document is created so that the header handler draws the
         ' address.
         blnPrint = True
+        Dim AddrTable As ADODB.Recordset = Nothing
         Try
             Dim myNoAddress As String = ""
             If gridStaffCorr.Enabled Then
@@ -145,7 +148,7 @@ Public Class frmHRCorr
                             " FROM  s3STAFF RIGHT OUTER JOIN" & _
                             " agHRSTAFFDETAIL ON s3STAFF.STAFFID = agHRSTAFFDETAIL.sSTAFFID" & _
                             " WHERE s3STAFF.SYSID=" & gridviewStaffCorr.GetDataRow(rows(iAloop))("SYSID").ToString
-                    Dim AddrTable As New ADODB.Recordset
+                    AddrTable = New ADODB.Recordset
                     ' A keyset cursor is used so that RecordCount returns a real count; a
                     ' forward-only ADO cursor reports -1, and the check below would then never
                     ' pass.
@@ -194,7 +197,7 @@ Public Class frmHRCorr
                             " s3CUSTOMERADDRESSES.ADDRESS3, s3CUSTOMERADDRESSES.ADDRESS4, s3CUSTOMERADDRESSES.ADDRESS5," & _
                             " s3CUSTOMERADDRESSES.POSTCODE FROM s3CUSTOMER RIGHT OUTER JOIN s3CUSTOMERADDRESSES ON" & _
                             " s3CUSTOMER.SYSID = s3CUSTOMERADDRESSES.CUSTOMERID WHERE s3CUSTOMER.SYSID=" & gridviewCustCorr.GetDataRow(rows(iAloop))("SYSID").ToString
-                    Dim AddrTable As New ADODB.Recordset
+                    AddrTable = New ADODB.Recordset
                     AddrTable.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
 
                     If AddrTable.RecordCount > 0 Then
@@ -229,9 +232,16 @@ Public Class frmHRCorr
                 Next
 
             End If
+            If myNoAddress <> "" Then
+                cMsgBoxOK("OK", "No Address Found For:" & vbNewLine & myNoAddress, "Warning", False, False)
+            End If
             myAddress = ""
         Catch ex As Exception
             cMsgBoxOK("OK", "There Was An Error Printing The Documents", "Error", False, False)
+        Finally
+            If AddrTable IsNot Nothing AndAlso AddrTable.State = ADODB.ObjectStateEnum.adStateOpen Then
+                AddrTable.Close()
+            End If
         End Try
         blnPrint = False
         myAddress = ""
@@ -263,8 +273,8 @@ Public Class frmHRCorr
             If gridStaffCorr.Enabled Then
                 Dim rows() As Integer = gridviewStaffCorr.GetSelectedRows()
                 For iAloop = 0 To rows.Length - 1
-                    ' CStr of a DBNull EMAIL throws, and the outer Catch then stops the whole
-                    ' send, not just this one address.
+                    ' A null EMAIL gives an empty address, which fails only for that recipient
+                    ' when sending.
                     myAddress = FixNull(GetDataField("s3STAFF", "EMAIL", "SYSID=" & gridviewStaffCorr.GetDataRow(rows(iAloop))("SYSID")).ToString)
                     arrEmail.Add(myAddress)
                 Next
@@ -306,6 +316,9 @@ Public Class frmHRCorr
                 Catch ex As Exception
                     cMsgBoxOK("OK", "Error Sending E-Mail To " & arrEmail.Item(iAloop).ToString, "Error", False, False)
 
+                Finally
+                    myMessage.Dispose()
+                    mySMTPClient.Dispose()
                 End Try
 
             Next
@@ -323,7 +336,10 @@ Public Class frmHRCorr
         mySQLString = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
         myExec.CommandText = mySQLString
         myExec.Connection = myDad.myOleConnection
-        GetDataField = CStr(myExec.ExecuteScalar)
+        Dim myResult As Object = myExec.ExecuteScalar
+        If myResult IsNot Nothing AndAlso Not IsDBNull(myResult) Then
+            GetDataField = CStr(myResult)
+        End If
 
     End Function
 

@@ -241,6 +241,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub SetRowExpanded(rowHandle As Integer, expanded As Boolean)
         End Sub
 
+        ' With no group rows, every valid handle is a data row's, and a data row stands for itself.
+        Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
+            Return rowHandle >= 0 AndAlso rowHandle < RowCount
+        End Function
+
+        Public ReadOnly Property DataRowCount As Integer
+            Get
+                Return RowCount
+            End Get
+        End Property
+
+        Public Function GetDataRowHandleByGroupRowHandle(rowHandle As Integer) As Integer
+            Return rowHandle
+        End Function
+
         ' The value the row is grouped by: that of the first grouping column.
         Public Function GetGroupRowValue(rowHandle As Integer) As Object
             Return If(GroupCount = 0, Nothing, GetRowCellValue(rowHandle, SortInfo.List(0).Column))
