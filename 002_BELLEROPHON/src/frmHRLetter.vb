@@ -39,6 +39,7 @@ Public Class frmHRLetter
     Private Sub barbuttonBold_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles barbuttonBold.ItemClick
         ' Down already holds the state after the click. A new Font replaces the whole style, so
         ' underline is read back and kept here.
+        If txtDoc.SelectionFont Is Nothing Then Exit Sub
         If barbuttonBold.Down Then
             If txtDoc.SelectionFont.Underline Then
                 txtDoc.SelectionFont = New Font(txtDoc.SelectionFont.FontFamily, txtDoc.SelectionFont.Size, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Point)
@@ -58,6 +59,7 @@ Public Class frmHRLetter
 
     Private Sub barbuttonUnderline_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles barbuttonUnderline.ItemClick
         ' Mirror of the bold handler: bold is read back so toggling underline does not drop it.
+        If txtDoc.SelectionFont Is Nothing Then Exit Sub
         If barbuttonUnderline.Down Then
             If txtDoc.SelectionFont.Bold Then
                 txtDoc.SelectionFont = New Font(txtDoc.SelectionFont.FontFamily, txtDoc.SelectionFont.Size, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Point)
@@ -207,9 +209,9 @@ Public Class frmHRLetter
     Private Sub bareditSize_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bareditSize.EditValueChanged
         ' Typed text that is not numeric is ignored, and the selection keeps its size.
         If TypeOf (bareditSize.EditValue) Is Int32 OrElse IsNumeric(bareditSize.EditValue) Then
-            ' The family comes from the control's base font, not the selection, so a size change
-            ' also resets the selection to that family.
-            txtDoc.SelectionFont = New Font(txtDoc.Font.FontFamily.ToString(), CSng(bareditSize.EditValue), txtDoc.SelectionFont.Style, GraphicsUnit.Point)
+            ' The family comes from the selection, so a size change keeps the selection's
+            ' family.
+            txtDoc.SelectionFont = New Font(txtDoc.SelectionFont.FontFamily, CSng(bareditSize.EditValue), txtDoc.SelectionFont.Style, GraphicsUnit.Point)
         End If
     End Sub
 
