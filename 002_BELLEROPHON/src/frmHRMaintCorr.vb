@@ -109,7 +109,8 @@ Public Class frmHRMaintCorr
             Dim myExecStr As String = "SELECT agHRCORRESPONDENCE.SYSHRCORRESPONDENCE, agHRCORRESPONDENCE.sCHILDTYPE, " & _
                "agHRCORRESPONDENCE.iPARENT, agHRCORRESPONDENCE.sAREA, agHRCORRESPONDENCE.iATTENDANCE, " & _
                "agHRCORRESPONDENCE.iSPECIALDATES, s3STAFF.FORENAME + ' ' + s3STAFF.SURNAME AS DATENAME, " & _
-               "s3STAFF_1.FORENAME + ' ' + s3STAFF_1.SURNAME AS ATTENDNAME, s3STAFF_2.FORENAME + ' ' + " & _
+               "s3STAFF_1.FORENAME + ' ' + s3STAFF_1.SURNAME AS ATTENDNAME, agHRCORRESPONDENCE.iATTENDANCE2, " & _
+               "agHRCORRESPONDENCE.iSPECIALDATES2, s3STAFF_2.FORENAME + ' ' + " & _
                "s3STAFF_2.SURNAME AS DATENAME2, s3STAFF_3.FORENAME + ' ' + s3STAFF_3.SURNAME AS ATTENDNAME2 " & _
                "FROM s3STAFF AS s3STAFF_2 RIGHT OUTER JOIN s3STAFF AS s3STAFF_3 RIGHT OUTER JOIN agHRCORRESPONDENCE " & _
                "ON s3STAFF_3.USERid = agHRCORRESPONDENCE.iATTENDANCE2 ON s3STAFF_2.USERid = " & _
@@ -185,6 +186,7 @@ Public Class frmHRMaintCorr
 
         mySQLString = "SELECT SYSHRCORRGROUPS, sGROUP FROM agHRCORRGROUPS"
         Dim myGroupAdapter As New OleDb.OleDbDataAdapter(mySQLString, myDad.myOleConnection)
+        myGroupTable.Clear()
         myGroupAdapter.Fill(myGroupTable)
         gridGroups.DataSource = myGroupTable
 
@@ -491,12 +493,13 @@ Public Class frmHRMaintCorr
         ' The final argument 1 groups the view by its first sort column, Group. Groups and
         ' documents are both sorted descending.
         gridviewLetters.SortInfo.ClearAndAddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(gridviewLetters.Columns("Group"), DevExpress.Data.ColumnSortOrder.Descending), New DevExpress.XtraGrid.Columns.GridColumnSortInfo(gridviewLetters.Columns("Document"), DevExpress.Data.ColumnSortOrder.Descending)}, 1)
-        ' GroupCount is the number of grouped columns, here 1, so the loop visits handles -2 and
-        ' -1.
-        For iAloop = 0 - gridviewLetters.GroupCount - 1 To -1
+        ' Group rows have handles -1, -2 and so on, one per group, and never outnumber the data
+        ' rows. Each group's first data row supplies its Group value.
+        For iAloop = -1 To 0 - gridviewLetters.DataRowCount Step -1
             ' ******************************************************************************************
             ' Get The DataRow
-            Dim myDataRow As DataRow = gridviewLetters.GetDataRow(iAloop)
+            Dim myDataRow As DataRow = Nothing
+            If gridviewLetters.IsValidRowHandle(iAloop) Then myDataRow = gridviewLetters.GetDataRow(gridviewLetters.GetDataRowHandleByGroupRowHandle(iAloop))
             ' ******************************************************************************************
             ' Verify The DataRow Was Found
             If myDataRow IsNot Nothing Then
@@ -512,7 +515,7 @@ Public Class frmHRMaintCorr
 
         ' The editor gets the focused row, and tempText holds whichever letter was last previewed
         ' by gridviewLetters_FocusedRowChanged.
-        If gridviewLetters.SelectedRowsCount > 0 Then
+        If gridviewLetters.SelectedRowsCount > 0 AndAlso gridviewLetters.GetDataRow(gridviewLetters.FocusedRowHandle) IsNot Nothing Then
             Dim frm As New frmHRLetter
             frm.myDad = myDad
             frm.myHeader = CStr(gridviewLetters.GetDataRow(gridviewLetters.FocusedRowHandle).Item("Document"))
