@@ -104,7 +104,7 @@ Partial Public Class frmHRMaintHours
         If listWeek.SelectedIndex >= 0 And listTemplate.SelectedIndex >= 0 Then
             ' The week number is the list position plus one, so the first entry is week 1. If no
             ' row matches, the key is 0 and the row lookup uses SYSHRSTAFFHOURS=0.
-            mySQLString = "SELECT * FROM agHRSTAFFHOURS WHERE SYSHRSTAFFHOURS=" & GetDataLong("agHRSTAFFHOURS", "SYSHRSTAFFHOURS", "sDESC='" & CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString.Replace("'", "''") & "' AND iWEEK=" & CType(listWeek.SelectedIndex + 1, Integer).ToString).ToString
+            mySQLString = "SELECT * FROM agHRSTAFFHOURS WHERE SYSHRSTAFFHOURS=" & GetDataLong("agHRSTAFFHOURS", "SYSHRSTAFFHOURS", "sSTAFFID='-1' AND sDESC='" & CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString.Replace("'", "''") & "' AND iWEEK=" & CType(listWeek.SelectedIndex + 1, Integer).ToString).ToString
             myRecordSet = New ADODB.Recordset
             ' A keyset cursor gives a real RecordCount. A forward-only cursor reports -1, which
             ' the check below would treat as no row.
