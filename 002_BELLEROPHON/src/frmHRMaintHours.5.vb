@@ -225,6 +225,7 @@ Partial Public Class frmHRMaintHours
 
     Private Sub bttnEditName_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles bttnEditName.ButtonClick
         Try
+            If String.IsNullOrEmpty(bttnEditName.Text) Then Exit Sub
             ' The rename matches on sDESC only, with no sSTAFFID filter. It changes every row
             ' carrying the old description, whatever its staff id.
             myExecString = "UPDATE agHRSTAFFHOURS SET sDESC=? WHERE sDESC=?"
@@ -246,7 +247,7 @@ Partial Public Class frmHRMaintHours
         Try
 
 
-            If e.KeyCode = Keys.Enter Then
+            If e.KeyCode = Keys.Enter AndAlso Not String.IsNullOrEmpty(bttnEditName.Text) Then
 
                 ' Pressing Enter does the same rename as the button.
                 myExecString = "UPDATE agHRSTAFFHOURS SET sDESC=? WHERE sDESC=?"
