@@ -216,7 +216,7 @@ Partial Public Class frmHRMaintHours
             listWeek.Items.Clear()
             ' Single quotes in the template name are doubled for the SQL literal. For example,
             ' O'Neil becomes 'O''Neil'.
-            mySQLString = "SELECT iWEEK FROM agHRSTAFFHOURS WHERE sDESC='" & Replace(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, "'", "''") & "'"
+            mySQLString = "SELECT DISTINCT iWEEK FROM agHRSTAFFHOURS WHERE sSTAFFID='-1' AND sDESC='" & Replace(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, "'", "''") & "' ORDER BY iWEEK"
             myRX = New ADODB.Recordset
             myRX.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If myRX.RecordCount > 0 Then
@@ -265,6 +265,14 @@ Partial Public Class frmHRMaintHours
                         End If
                     Next iAloop
                     PopWeekList()
+                    ' The cache is keyed only by week number, so it is cleared once the weeks are
+                    ' renumbered, and the editors start again from week 1, selected while
+                    ' blnLoading keeps the removed week's times out of the cache.
+                    myTempArray.Clear()
+                    blnLoading = True
+                    listWeek.SelectedIndex = 0
+                    PopSchedAndTimes()
+                    myWeek = 1
                 End If
             End If
         Catch myException As Exception
@@ -276,14 +284,19 @@ Partial Public Class frmHRMaintHours
     Private Sub bttnAddWeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnAddWeek.Click
         ' The new week is numbered one past the list count. For example, with weeks 1,2,3 listed
         ' it inserts week 4. sSTAFFID '-1' marks template rows. This needs a selected template.
-        myExecString = "INSERT INTO agHRSTAFFHOURS (SYSHRSTAFFHOURS, sSTAFFID, iWEEK, sDESC) VALUES (" & s3GBCode.GetNewSeed(myDad).ToString & ",'-1'," & (listWeek.Items.Count + 1).ToString & ",?)"
-        myExec.CommandText = myExecString
-        myExec.Connection = myDad.myOleConnection
-        myExec.Parameters.Clear()
-        myExec.Parameters.AddWithValue("@sDESC", CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString)
-        myExec.ExecuteNonQuery()
-        myExec.Parameters.Clear()
-        PopWeekList()
+        Try
+            myExecString = "INSERT INTO agHRSTAFFHOURS (SYSHRSTAFFHOURS, sSTAFFID, iWEEK, sDESC) VALUES (" & s3GBCode.GetNewSeed(myDad).ToString & ",'-1'," & (listWeek.Items.Count + 1).ToString & ",?)"
+            myExec.CommandText = myExecString
+            myExec.Connection = myDad.myOleConnection
+            myExec.Parameters.Clear()
+            myExec.Parameters.AddWithValue("@sDESC", CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString)
+            myExec.ExecuteNonQuery()
+            myExec.Parameters.Clear()
+            PopWeekList()
+        Catch myException As Exception
+            s3GBCode.cMsgBoxOK("OK", "There Was An Error Adding The New Week", "Error", False, False)
+            Exit Sub
+        End Try
     End Sub
 
     Private Sub listTemplate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listTemplate.SelectedIndexChanged
