@@ -68,13 +68,13 @@ Partial Public Class frmHRMaintenance
             myRS.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             'display info
-            txtPlanName.Text = myRS.Fields("sPLANNAME").Value
-            memoPlanDesc.Text = myRS.Fields("sDESC").Value
+            txtPlanName.Text = s3GBCode.FixNull(myRS.Fields("sPLANNAME").Value)
+            memoPlanDesc.Text = s3GBCode.FixNull(myRS.Fields("sDESC").Value)
             myRS.Close()
 
             'Get the courses
             Dim myDataad As New System.Data.OleDb.OleDbDataAdapter(mySQLString, myDad.myOleConnection)
-            mySQLString = "SELECT agHRTRAININGCOURSES.sCOURSENAME AS [Course Name] FROM agHRTRAININGPLANS RIGHT OUTER JOIN  agHRTRAININGPLANDETAIL ON agHRTRAININGPLANS.SYSHRTRAININGPLANS = agHRTRAININGPLANDETAIL.iPLANID LEFT OUTER JOIN   agHRTRAININGCOURSES ON agHRTRAININGPLANDETAIL.iCOURSEID = agHRTRAININGCOURSES.SYSHRTRAININGCOURSES WHERE agHRTRAININGPLANS.SYSHRTRAININGPLANS= " & myPlanID.ToString
+            mySQLString = "SELECT agHRTRAININGCOURSES.sCOURSENAME AS [Course Name], agHRTRAININGPLANDETAIL.iCOURSEID AS CourseID FROM agHRTRAININGPLANS RIGHT OUTER JOIN  agHRTRAININGPLANDETAIL ON agHRTRAININGPLANS.SYSHRTRAININGPLANS = agHRTRAININGPLANDETAIL.iPLANID LEFT OUTER JOIN   agHRTRAININGCOURSES ON agHRTRAININGPLANDETAIL.iCOURSEID = agHRTRAININGCOURSES.SYSHRTRAININGCOURSES WHERE agHRTRAININGPLANS.SYSHRTRAININGPLANS= " & myPlanID.ToString
             myDataad.SelectCommand.CommandText = mySQLString
             ' myCourseDatatable is reused between selections and Fill appends rows, so it is
             ' cleared first to show only this plan's courses.
@@ -82,6 +82,8 @@ Partial Public Class frmHRMaintenance
             myDataad.Fill(myCourseDatatable)
 
             gridplanCourses.DataSource = myCourseDatatable
+            ' CourseID is kept for UpdatePlan, which writes the plan's courses again.
+            gridviewPlanCourses.Columns("CourseID").Visible = False
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Displaying The Plan Information", "Error", False, False)
