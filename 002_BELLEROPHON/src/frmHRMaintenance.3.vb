@@ -156,12 +156,10 @@ Partial Public Class frmHRMaintenance
             Dim myRow As DataRow
 
             Dim lPlanID As Long
-            Dim lLevelID As Long
             ' The plan to update is the focused row of gridViewPlans, and its PlanID keys the
             ' update and the detail rows.
             myRow = gridViewPlans.GetDataRow(gridViewPlans.FocusedRowHandle)
             lPlanID = myRow("PlanID")
-            lLevelID = myRow("iLEVELS")
 
             mySQLString = "UPDATE agHRTRAININGPLANS SET sPLANNAME=?, sDESC=? WHERE SYSHRTRAININGPLANS=" & lPlanID.ToString
             myExec.CommandText = mySQLString
@@ -172,7 +170,10 @@ Partial Public Class frmHRMaintenance
             myExec.ExecuteNonQuery()
             myExec.Parameters.Clear()
 
-            mySQLString = "DELETE FROM agHRTRAININGPLANS WHERE iPLANID=" & lPlanID.ToString
+            mySQLString = "DELETE FROM agHRTRAININGPLANDETAIL WHERE iPLANID=" & lPlanID.ToString
+            myExec.CommandText = mySQLString
+            myExec.Connection = myDad.myOleConnection
+            myExec.ExecuteNonQuery()
             ' iINDEX is the grid position counted from 0, so the plan keeps the grid order: three
             ' courses are stored with 0, 1 and 2.
             For iAloop = 0 To gridviewPlanCourses.RowCount - 1
@@ -328,7 +329,7 @@ Partial Public Class frmHRMaintenance
 
             Else
                 sCourseName = sender.text & ""
-                mySQLString = "SELECT agHRTRAININGLEVELS.sDESC as [Desc], agHRTRAININGLEVELS.SYSHRTRAININGLEVELS as LevelID" _
+                mySQLString = "SELECT agHRTRAININGLEVELS.sDESC as LevelDesc, agHRTRAININGLEVELS.SYSHRTRAININGLEVELS as LevelID" _
                   & " FROM agHRTRAININGCOURSES RIGHT OUTER JOIN agHRTRAININGLEVELS ON agHRTRAININGCOURSES.iLEVELS = agHRTRAININGLEVELS.iLEVELID WHERE sCOURSENAME=?"
             End If
 
