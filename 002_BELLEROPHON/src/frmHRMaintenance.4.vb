@@ -19,11 +19,12 @@ Partial Public Class frmHRMaintenance
     ''' </summary>
     Private Sub comboCourses_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles comboCourses.EditValueChanged
         Dim tDR As DataRow
+        Dim myCourse As New ADODB.Recordset
+        Dim myDept As New ADODB.Recordset
         Try
             ' Single quotes are doubled so a name containing an apostrophe stays inside the SQL
             ' literal. Only the first course returned for the name is used.
             mySQLString = "SELECT SYSHRTRAININGCOURSES as CourseID, sCOURSENAME as CourseName, iDEPARTMENTS FROM agHRTRAININGCOURSES WHERE sCOURSENAME='" & Replace(sender.TEXT.ToString, "'", "''") & "'"
-            Dim myCourse As New ADODB.Recordset
             ' The new row is only added when a course matches, so an unknown name leaves the list
             ' unchanged.
             tDR = myPreDatatable.NewRow
@@ -34,11 +35,10 @@ Partial Public Class frmHRMaintenance
                 tDR.Item("CourseName") = myCourse.Fields("CourseName").Value
                 If Not myCourse.Fields("iDEPARTMENTS").Value Is System.DBNull.Value Then
                     Dim DeptPresent As Boolean = False
-                    Dim myDept As New ADODB.Recordset
                     Dim strDeptSQL As String
                     strDeptSQL = "SELECT s3STAFFDEPARTMENTS.SYSID, s3STAFFDEPARTMENTS.DEPARTMENT FROM agHRTRAININGDEPTS INNER JOIN " & _
                                                         "s3STAFFDEPARTMENTS ON agHRTRAININGDEPTS.iSTAFFDEPTID = s3STAFFDEPARTMENTS.SYSID WHERE" & _
-                                                        " agHRTRAININGCOURSES.iTRAININGDEPTID=" & myCourse.Fields("iDEPARTMENTS").Value.ToString
+                                                        " agHRTRAININGDEPTS.iTRAININGDEPTID=" & myCourse.Fields("iDEPARTMENTS").Value.ToString
                     myDept.Open(strDeptSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, -1)
                     If myDept.RecordCount > 0 Then
                         myDept.MoveFirst()
@@ -53,7 +53,7 @@ Partial Public Class frmHRMaintenance
                             End If
                         Next
                     End If
-                    If DeptPresent = False Then
+                    If DeptPresent = False AndAlso myDept.RecordCount > 0 Then
                         Dim myDeptDR As DataRow
                         myDeptDR = myDeptDataTable.NewRow
                         myDeptDR.Item("DeptID") = myDept.Fields("SYSID").Value
@@ -68,6 +68,8 @@ Partial Public Class frmHRMaintenance
             myCourse.Close()
             gridCourses.DataSource = myPreDatatable
         Catch ex As Exception
+            If myDept.State <> ADODB.ObjectStateEnum.adStateClosed Then myDept.Close()
+            If myCourse.State <> ADODB.ObjectStateEnum.adStateClosed Then myCourse.Close()
             ' Any failure, including one in the department lookup, shows this one message. Steps
             ' already done, such as a department added to the grid, are kept.
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Adding The Course", "Error", False, False)
@@ -148,6 +150,16 @@ Partial Public Class frmHRMaintenance
     Private Sub txtLvlAdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLvlAdd.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Not txtLvlAdd.Text = "" Then
+                Dim blnFound As Boolean = False
+                For iAloop = 0 To gridviewLevels.RowCount - 1
+                    If gridviewLevels.GetDataRow(iAloop).Item("LevelDesc") = txtLvlAdd.Text Then
+                        blnFound = True
+                    End If
+                Next
+                If blnFound Then
+                    s3GBCode.cMsgBoxOK("OK", "Level Already Exists", "Error", False, False)
+                    Exit Sub
+                End If
                 Dim myTrainLvlID As Long
                 myTrainLvlID = s3GBCode.GetNewSeed(myDad)
                 Dim tDR As DataRow
@@ -355,7 +367,7 @@ Partial Public Class frmHRMaintenance
     Private Sub PopTandDFilters()
         ' The items are cleared first because this runs on every visit to the time-and-attendance
         ' page.
-        comboDepts.Properties.Items.Clear()
+        comboDept.Properties.Items.Clear()
         comboDivs.Properties.Items.Clear()
         lookupID.Properties.DataSource = myStaffSignTable
         lookupName.Properties.DataSource = myStaffSignTable
@@ -373,7 +385,7 @@ Partial Public Class frmHRMaintenance
         If myRecordSet.RecordCount > 0 Then
             myRecordSet.MoveFirst()
             While myRecordSet.EOF = False
-                comboDepts.Properties.Items.Add(myRecordSet.Fields("DEPARTMENT").Value)
+                comboDept.Properties.Items.Add(myRecordSet.Fields("DEPARTMENT").Value)
                 myRecordSet.MoveNext()
             End While
         End If
