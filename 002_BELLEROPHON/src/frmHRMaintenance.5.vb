@@ -16,6 +16,7 @@ Partial Public Class frmHRMaintenance
             CheckMaintenanceType("Sign Period")
             CheckMaintenanceType("Auto Sign Out")
             CheckMaintenanceType("Probation Alert")
+            CheckMaintenanceType("Max Away Time")
 
 
             ' Only the time scale is a text value, so it is quoted with single quotes doubled. The
@@ -69,10 +70,11 @@ Partial Public Class frmHRMaintenance
                 myExec.ExecuteNonQuery()
             End If
 
-            ' An unchecked birthday box removes the setting entirely, while a checked box only
-            ' updates an existing row.
+            ' An unchecked birthday box removes the setting entirely, while a checked box makes
+            ' sure the row exists and then updates it.
             If chkBirthday.Checked = True Then
                 If txtBirthdayDays.Text <> "" AndAlso IsNumeric(txtBirthdayDays.Text) Then
+                    CheckMaintenanceType("Birthday Alert")
                     mySQLString = "UPDATE agHRMAINT SET vVALUE = " & txtBirthdayDays.Text.ToString & " WHERE sTYPE='Birthday Alert'"
                     myExec.CommandText = mySQLString
                     myExec.Connection = myDad.myOleConnection
@@ -247,7 +249,7 @@ Partial Public Class frmHRMaintenance
 
     Private Sub bttnEditYears_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles bttnEditYears.ButtonClick
         ' Blank entries and zero are rejected. An entry already in the list is ignored.
-        If bttnEditYears.Text <> "" AndAlso bttnEditYears.Text <> 0 Then
+        If bttnEditYears.Text <> "" AndAlso IsNumeric(bttnEditYears.Text) AndAlso bttnEditYears.Text <> 0 Then
             Dim blnAdd As Boolean
             blnAdd = False
             ' The loop counter is the shared form field iAloop.
@@ -264,7 +266,7 @@ Partial Public Class frmHRMaintenance
     Private Sub bttnEditYears_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles bttnEditYears.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' This handles the Enter key with the same rules as the button click.
-            If bttnEditYears.Text <> "" AndAlso bttnEditYears.Text <> 0 Then
+            If bttnEditYears.Text <> "" AndAlso IsNumeric(bttnEditYears.Text) AndAlso bttnEditYears.Text <> 0 Then
                 Dim blnAdd As Boolean
                 blnAdd = False
                 For iAloop = 0 To listYears.Items.Count - 1
@@ -317,7 +319,7 @@ Partial Public Class frmHRMaintenance
     Private Sub bttnRemoveRetire_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnRemoveRetire.Click
         Try
             If gridviewRetire.FocusedRowHandle >= 0 Then
-                myRetireTable.Rows.RemoveAt(gridviewRetire.FocusedRowHandle)
+                myRetireTable.Rows.Remove(gridviewRetire.GetDataRow(gridviewRetire.FocusedRowHandle))
             End If
         Catch ex As Exception
             cMsgBoxOK("OK", "There was an error removing the retirement alert", "Error", False, False)
@@ -361,7 +363,7 @@ Partial Public Class frmHRMaintenance
         ' matches forename, a space, then surname, the same form used for the Name column.
         If lookupID.EditValue <> "" Then sTandDWhere = sTandDWhere & " AND agHRSTAFFDETAIL.sUNIQUEID='" & Replace(CStr(lookupID.EditValue), "'", "''") & "' "
         If lookupName.EditValue <> "" Then sTandDWhere = sTandDWhere & " AND s3STAFF.FORENAME + ' ' + s3STAFF.SURNAME = '" & Replace(CStr(lookupName.EditValue), "'", "''") & "'"
-        If comboDepts.EditValue <> "" Then sTandDWhere = sTandDWhere & " AND s3STAFFDEPARTMENTS.DEPARTMENT= '" & Replace(CStr(comboDept.EditValue), "'", "''") & "'"
+        If comboDept.EditValue <> "" Then sTandDWhere = sTandDWhere & " AND s3STAFFDEPARTMENTS.DEPARTMENT= '" & Replace(CStr(comboDept.EditValue), "'", "''") & "'"
         If comboDivs.EditValue <> "" Then sTandDWhere = sTandDWhere & " AND s3STAFF.DIVISION='" & Replace(CStr(comboDivs.EditValue), "'", "''") & "'"
 
         PopTandDSignStaff()
