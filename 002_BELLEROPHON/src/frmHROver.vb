@@ -22,9 +22,11 @@ Public Class frmHROver
         ' PopGroups adds each division panel's width onto this, so it starts at zero.
         panelMain.Width = 0
 
+        Dim myBrad As New frmHROverBrad
+        myBradSize = myBrad.Size
+
         PopGroups()
 
-        Dim myBrad As New frmHROverBrad
         ' A form must stop being top-level before it can be added as a child control. Windows
         ' Forms throws otherwise.
         myBrad.TopLevel = False
@@ -147,6 +149,8 @@ Public Class frmHROver
 
         Catch ex As Exception
             ' Any failure shows one message. Groups already added stay on screen.
+            If myRS2 IsNot Nothing AndAlso myRS2.State <> ObjectStateEnum.adStateClosed Then myRS2.Close()
+            If myRS IsNot Nothing AndAlso myRS.State <> ObjectStateEnum.adStateClosed Then myRS.Close()
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Populating The Staff Groups", "Error", False, False)
             Exit Sub
         End Try
