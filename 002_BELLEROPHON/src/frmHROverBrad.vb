@@ -129,7 +129,7 @@ Public Class frmHROverBrad
 
     ''' <summary>
     ''' One absence spell. Total is the number of records in it, and myDate is the start of its
-    ''' first record.
+    ''' latest record.
     ''' </summary>
     Private Structure Bradford
         Dim Total As Int32
@@ -305,6 +305,7 @@ Public Class frmHROverBrad
             End If
 
         Catch ex As Exception
+            If myRecordset IsNot Nothing AndAlso myRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("OK", "There Was An Error Generating The Illness/Absence Chart", "Error", False, False)
         End Try
     End Sub
@@ -338,10 +339,10 @@ Public Class frmHROverBrad
             While Not myRecordset.EOF
                 myDays = CInt(DateDiff(DateInterval.Day, _
                         myRecordset.Fields("dSTART").Value, _
-                        myRecordset.Fields("dEND").Value))
+                        myRecordset.Fields("dEND").Value)) + 1
 
-                ' A record that starts and ends on the same date gives a DateDiff of 0 and is
-                ' counted as one day. A record from the 3rd to the 7th counts 4.
+                ' Both the start and end dates are counted, so a record that starts and ends on
+                ' the same date counts one day. A record from the 3rd to the 7th counts 5.
                 If myDays = 0 Then
                     myDays = 1
                 End If
@@ -433,13 +434,18 @@ Public Class frmHROverBrad
                 Format(CDate(timeTo.EditValue), "HH:mm:ss")))
 
             For iAloop = 0 To myValPoint
-                ' Each window runs from the month mark to the end of the whole range, not to the
-                ' next month mark. Dates go into SQL month first, while the strings built for
-                ' CDate are day first.
-                mySQLString = "SELECT COUNT (sSTAFFID) FROM agHRSTAFFDETAIL WHERE dSTART >= '" & _
+                ' Each window runs from the month mark to the next month mark, and no later than
+                ' the end of the whole range. Dates go into SQL month first, while the strings
+                ' built for CDate are day first.
+                mySQLString = "SELECT COUNT (agHRSTAFFDETAIL.sSTAFFID) FROM agHRSTAFFDETAIL " & _
+                                "LEFT OUTER JOIN s3STAFF ON agHRSTAFFDETAIL.sSTAFFID = s3STAFF.STAFFID " & _
+                                "WHERE agHRSTAFFDETAIL.dSTART >= '" & _
                                 Format(CDate(Format(CDate(dateFrom.EditValue), "dd/MM/yyyy") & " " & _
                                 Format(CDate(timeFrom.EditValue), "HH:mm:ss")).AddMonths(iAloop), "MM/dd/yyyy HH:mm:ss") & _
-                                "' AND dSTART <='" & Format(CDate(dateTo.EditValue), "MM/dd/yyyy") & " " & _
+                                "' AND agHRSTAFFDETAIL.dSTART < '" & _
+                                Format(CDate(Format(CDate(dateFrom.EditValue), "dd/MM/yyyy") & " " & _
+                                Format(CDate(timeFrom.EditValue), "HH:mm:ss")).AddMonths(iAloop + 1), "MM/dd/yyyy HH:mm:ss") & _
+                                "' AND agHRSTAFFDETAIL.dSTART <='" & Format(CDate(dateTo.EditValue), "MM/dd/yyyy") & " " & _
                                 Format(CDate(timeTo.EditValue), "HH:mm:ss") & "' " & _
                                 myWhere
 
@@ -450,10 +456,15 @@ Public Class frmHROverBrad
                 .AddMonths(iAloop), New Double() {myExec.ExecuteScalar}))
 
 
-                mySQLString = "SELECT COUNT (sSTAFFID) FROM agHRSTAFFDETAIL WHERE dEND >= '" & _
+                mySQLString = "SELECT COUNT (agHRSTAFFDETAIL.sSTAFFID) FROM agHRSTAFFDETAIL " & _
+                "LEFT OUTER JOIN s3STAFF ON agHRSTAFFDETAIL.sSTAFFID = s3STAFF.STAFFID " & _
+                "WHERE agHRSTAFFDETAIL.dEND >= '" & _
                 Format(CDate(Format(CDate(dateFrom.EditValue), "dd/MM/yyyy") & " " & _
                 Format(CDate(timeFrom.EditValue), "HH:mm:ss")).AddMonths(iAloop), "MM/dd/yyyy HH:mm:ss") & _
-                    "' AND dEND <='" & Format(CDate(dateTo.EditValue), "MM/dd/yyyy") & " " & _
+                    "' AND agHRSTAFFDETAIL.dEND < '" & _
+                Format(CDate(Format(CDate(dateFrom.EditValue), "dd/MM/yyyy") & " " & _
+                Format(CDate(timeFrom.EditValue), "HH:mm:ss")).AddMonths(iAloop + 1), "MM/dd/yyyy HH:mm:ss") & _
+                    "' AND agHRSTAFFDETAIL.dEND <='" & Format(CDate(dateTo.EditValue), "MM/dd/yyyy") & " " & _
                     Format(CDate(timeTo.EditValue), "HH:mm:ss") & "' " & _
                 myWhere
 
@@ -597,6 +608,7 @@ Public Class frmHROverBrad
             End If
 
         Catch ex As Exception
+            If myRecordset IsNot Nothing AndAlso myRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("OK", "There Was An Error Generating The Staff Population Chart", "Error", False, False)
         End Try
     End Sub
@@ -755,6 +767,7 @@ Public Class frmHROverBrad
             End If
 
         Catch ex As Exception
+            If myRecordset IsNot Nothing AndAlso myRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("OK", "There Was An Error Generating The Bradford Scores Chart", "Error", False, False)
         End Try
 
@@ -868,6 +881,7 @@ Public Class frmHROverBrad
                 chartOver.Size = New System.Drawing.Size(chartOver.Series.Item(0).Points.Count * 15, 300)
             End If
         Catch ex As Exception
+            If myRecordset IsNot Nothing AndAlso myRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordset.Close()
             cMsgBoxOK("OK", "There Was An Error Generating The Staff Hours Worked Ratio Chart", _
             "Error", False, False)
         End Try
@@ -1118,9 +1132,9 @@ Public Class frmHROverBrad
 
                 If arrBradford.Count = 0 Then
                     ' Assigning Nothing resets every field of the structure to its default before
-                    ' the spell is filled in.
+                    ' the spell is filled in. The record itself is counted when it joins below.
                     bradPrev = Nothing
-                    bradPrev.Total = 1
+                    bradPrev.Total = 0
                     bradPrev.myDate = CDate(myRecordset.Fields("dSTART").Value)
                     arrBradford.Add(bradPrev)
                 End If
@@ -1131,10 +1145,10 @@ Public Class frmHROverBrad
 
                 Dim flagStart As Boolean = False
 
-                ' A new spell starts only if some date strictly between the spell's first day and
+                ' A new spell starts only if some date strictly between the spell's latest start and
                 ' this record's start has a DayOfWeek equal to one of the arrWorkDays indexes.
                 ' Otherwise the record joins the current spell. The gap is measured from the
-                ' spell's first start, because myDate is not moved when records join.
+                ' spell's latest start, because myDate moves on as records join.
                 Do While myDate < myRecordset.Fields("dSTART").Value
                     For iTotNo = 0 To arrWorkDays.Count - 1
                         If myDate.DayOfWeek = arrWorkDays.Item(iTotNo) Then
@@ -1153,8 +1167,9 @@ Public Class frmHROverBrad
 
                 Else
                     ' Bradford is a Structure, so thisBrad is a copy of the list entry. The next
-                    ' line writes it back; without that, the added record would be lost.
+                    ' lines write it back; without that, the added record would be lost.
                     thisBrad.Total = thisBrad.Total + 1
+                    thisBrad.myDate = CDate(myRecordset.Fields("dSTART").Value)
                     arrBradford.Item(arrBradford.Count - 1) = thisBrad
                 End If
 
