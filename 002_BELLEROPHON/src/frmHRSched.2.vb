@@ -69,9 +69,11 @@ Partial Public Class frmHRSched
             Case "End"
                 ' An End typed earlier than Start is replaced with Start plus the course length.
                 ' It is not swapped or refused.
-                dtEnd = gridviewSchedCourses.GetDataRow(e.RowHandle)("Start")
-                If e.Value < gridviewSchedCourses.GetDataRow(e.RowHandle)("Start") Then
-                    gridviewSchedCourses.GetDataRow(e.RowHandle)("End") = dtEnd.AddDays(iDays).AddHours(iHours).AddMinutes(iMins)
+                If Not gridviewSchedCourses.GetDataRow(e.RowHandle)("Start") Is DBNull.Value Then
+                    dtEnd = gridviewSchedCourses.GetDataRow(e.RowHandle)("Start")
+                    If e.Value < gridviewSchedCourses.GetDataRow(e.RowHandle)("Start") Then
+                        gridviewSchedCourses.GetDataRow(e.RowHandle)("End") = dtEnd.AddDays(iDays).AddHours(iHours).AddMinutes(iMins)
+                    End If
                 End If
                 If gridviewSchedCourses.Columns.Count > 0 And blnCourseEditable = True Then
                     If DateDiff(DateInterval.Day, FixNullDate(gridviewSchedCourses.GetDataRow(e.RowHandle)("Start")), FixNullDate(gridviewSchedCourses.GetDataRow(e.RowHandle)("End"))) <= 1 Then
@@ -103,12 +105,14 @@ Partial Public Class frmHRSched
                 gridviewSchedPlanCourses.GetDataRow(e.RowHandle)("End") = dtStart.AddDays(iDays).AddHours(iHours).AddMinutes(iMins)
             End If
         End If
-        ' The last row is skipped because it has no following row to adjust.
-        If e.Column.Caption = "End" And Not (e.RowHandle = gridviewSchedPlanCourses.RowCount - 1) Then
+        If e.Column.Caption = "End" And Not gridviewSchedPlanCourses.GetDataRow(e.RowHandle)("Start") Is DBNull.Value Then
             dtEnd = gridviewSchedPlanCourses.GetDataRow(e.RowHandle)("Start")
             If e.Value < gridviewSchedPlanCourses.GetDataRow(e.RowHandle)("Start") Then
                 gridviewSchedPlanCourses.GetDataRow(e.RowHandle)("End") = dtEnd.AddDays(iDays).AddHours(iHours).AddMinutes(iMins)
             End If
+        End If
+        ' The last row is skipped because it has no following row to adjust.
+        If e.Column.Caption = "End" And Not (e.RowHandle = gridviewSchedPlanCourses.RowCount - 1) Then
             ' Change start date of next row to the end date of this row
             If Not gridviewSchedPlanCourses.GetDataRow(e.RowHandle + 1)(0) Is Nothing Then
                 If Not gridviewSchedPlanCourses.GetDataRow(e.RowHandle + 1)("Start") Is DBNull.Value Then
@@ -198,6 +202,7 @@ Partial Public Class frmHRSched
             bttnCourseEdit.Text = "Edit Selected Course"
             bttnCourseCancel.Visible = False
             RefreshCoursePreReqs()
+            If gridviewSchedCourses.GetDataRow(e.FocusedRowHandle) Is Nothing Then Exit Sub
 
             For iAloop = 0 To schedStoreCourses.Appointments.Count - 1
                 ' Appointments are matched to the row by their Description holding the event ID.
