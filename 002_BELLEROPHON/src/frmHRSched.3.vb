@@ -156,9 +156,9 @@ Partial Public Class frmHRSched
                 Try
                     For iAloop = 0 To gridviewSchedPlanCourses.RowCount - 1
                         myrow2 = gridviewSchedPlanCourses.GetDataRow(iAloop)
-                        ' Dates are written month first with MM/dd/yyyy, whatever the user's
+                        ' Dates are written month first with MM/dd/yyyy HH:mm:ss, whatever the user's
                         ' culture. Each row is updated by its hidden SYSHRTRAININGEVENTS key.
-                        mySQLString = "UPDATE agHRTRAININGEVENTS SET dSTART='" + Format(myrow2("Start"), "MM/dd/yyyy") + "', dEND='" + Format(myrow2("End"), "MM/dd/yyyy") + "' WHERE SYSHRTRAININGEVENTS=" + myrow2("SYSHRTRAININGEVENTS").ToString
+                        mySQLString = "UPDATE agHRTRAININGEVENTS SET dSTART='" + Format(myrow2("Start"), "MM/dd/yyyy HH:mm:ss") + "', dEND='" + Format(myrow2("End"), "MM/dd/yyyy HH:mm:ss") + "' WHERE SYSHRTRAININGEVENTS=" + myrow2("SYSHRTRAININGEVENTS").ToString
                         myExec.CommandText = mySQLString
                         myExec.Connection = myDad.myOleConnection
                         myExec.ExecuteNonQuery()
@@ -308,11 +308,10 @@ Partial Public Class frmHRSched
         Try
 
 
-            ' Dates and times are compared separately, so a span from 1 Jan 22:00 to 2 Jan 06:00
-            ' is rejected because 06:00 is earlier than 22:00, even though the end moment is
-            ' later.
-            If dateStart.EditValue <= dateEnd.EditValue Then
-                If timeStart.EditValue <= timeEnd.EditValue Then
+            ' Each date is joined with its time before comparing, so a span from 1 Jan 22:00 to
+            ' 2 Jan 06:00 is accepted because the end moment is later.
+            If CDate(dateStart.EditValue).Date <= CDate(dateEnd.EditValue).Date Then
+                If CombineDateTime(dateStart.EditValue, timeStart.EditValue) <= CombineDateTime(dateEnd.EditValue, timeEnd.EditValue) Then
                     iNewId = GetNewSeed(myDad)
                     ' The ? markers are positional, so the AddWithValue calls below must stay in
                     ' the order sNOTES, sAUTHORISEDBY, sNAME. sTYPE is always written as Holiday,
@@ -344,29 +343,31 @@ Partial Public Class frmHRSched
         End Try
     End Sub
 
+    Private Function CombineDateTime(ByVal dateValue As Object, ByVal timeValue As Object) As Date
+        Return CDate(dateValue).Date.Add(CDate(timeValue).TimeOfDay)
+    End Function
+
     Private Sub UpdateDate()
         Dim ex As Exception
 
         Try
-            If dateStart.EditValue <= dateEnd.EditValue Then
-                If dateStart.EditValue = dateEnd.EditValue Then
-                    If timeStart.EditValue <= timeEnd.EditValue Then
-                        ' The parameter order here is sNAME, sNOTES, sAUTHORISEDBY, which differs
-                        ' from the insert, so the AddWithValue calls follow this order and not
-                        ' SaveNewDate's.
-                        myExecString = "UPDATE agHRSTAFFATTENDANCE SET sNAME=?, dSTART='" + Format(CDate(dateStart.EditValue), "MM/dd/yyyy") + " " + Format(CDate(timeStart.EditValue), "HH:mm:ss") + "', dEND='" + Format(CDate(dateEnd.EditValue), "MM/dd/yyyy") + " " + Format(CDate(timeEnd.EditValue), "HH:mm:ss") + "', sNOTES=?, sAUTHORISEDBY=?, bPAYED='" + chkPayed.Checked.ToString + "' WHERE SYSHRSTAFFATTENDANCE=" + gridviewDates.GetDataRow(gridviewDates.FocusedRowHandle)("SYSID").ToString
-                        myExec.CommandText = myExecString
-                        myExec.Connection = myDad.myOleConnection
-                        myExec.Parameters.Clear()
-                        myExec.Parameters.AddWithValue("?", txtName.Text & "")
-                        myExec.Parameters.AddWithValue("?", memoDesc.Text & "")
-                        myExec.Parameters.AddWithValue("?", myDad.UserName & "")
-                        myExec.ExecuteNonQuery()
-                        myExec.Parameters.Clear()
-                        PopSpecialDates()
-                    Else
-                        cMsgBoxOK("OK", "End Time cannot be before Start Time", "Error", False, False)
-                    End If
+            If CDate(dateStart.EditValue).Date <= CDate(dateEnd.EditValue).Date Then
+                If CombineDateTime(dateStart.EditValue, timeStart.EditValue) <= CombineDateTime(dateEnd.EditValue, timeEnd.EditValue) Then
+                    ' The parameter order here is sNAME, sNOTES, sAUTHORISEDBY, which differs
+                    ' from the insert, so the AddWithValue calls follow this order and not
+                    ' SaveNewDate's.
+                    myExecString = "UPDATE agHRSTAFFATTENDANCE SET sNAME=?, dSTART='" + Format(CDate(dateStart.EditValue), "MM/dd/yyyy") + " " + Format(CDate(timeStart.EditValue), "HH:mm:ss") + "', dEND='" + Format(CDate(dateEnd.EditValue), "MM/dd/yyyy") + " " + Format(CDate(timeEnd.EditValue), "HH:mm:ss") + "', sNOTES=?, sAUTHORISEDBY=?, bPAYED='" + chkPayed.Checked.ToString + "' WHERE SYSHRSTAFFATTENDANCE=" + gridviewDates.GetDataRow(gridviewDates.FocusedRowHandle)("SYSID").ToString
+                    myExec.CommandText = myExecString
+                    myExec.Connection = myDad.myOleConnection
+                    myExec.Parameters.Clear()
+                    myExec.Parameters.AddWithValue("?", txtName.Text & "")
+                    myExec.Parameters.AddWithValue("?", memoDesc.Text & "")
+                    myExec.Parameters.AddWithValue("?", myDad.UserName & "")
+                    myExec.ExecuteNonQuery()
+                    myExec.Parameters.Clear()
+                    PopSpecialDates()
+                Else
+                    cMsgBoxOK("OK", "End Time cannot be before Start Time", "Error", False, False)
                 End If
             Else
                 cMsgBoxOK("OK", "End Date cannot be before Start Date", "Error", False, False)
@@ -378,10 +379,13 @@ Partial Public Class frmHRSched
 
     Private Sub bttnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnDelete.Click
         ' Deletes the focused special date using its hidden SYSID.
-        myExecString = "DELETE FROM agHRSTAFFATTENDANCE WHERE SYSHRSTAFFATTENDANCE=" + gridviewDates.GetDataRow(gridviewDates.FocusedRowHandle)("SYSID").ToString
+        Dim myrow As DataRow = gridviewDates.GetDataRow(gridviewDates.FocusedRowHandle)
+        If myrow Is Nothing Then Exit Sub
+        myExecString = "DELETE FROM agHRSTAFFATTENDANCE WHERE SYSHRSTAFFATTENDANCE=" + myrow("SYSID").ToString
         myExec.CommandText = myExecString
         myExec.Connection = myDad.myOleConnection
         myExec.ExecuteNonQuery()
+        PopSpecialDates()
     End Sub
 
     Private Sub gridviewDates_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gridviewDates.FocusedRowChanged
@@ -392,10 +396,10 @@ Partial Public Class frmHRSched
             txtName.Text = myrow("Name")
             memoDesc.Text = myrow("Description")
             ' One stored value is split across a time editor and a date editor.
-            timeStart.EditValue = Format(CDate(myrow("Start")), "HH:mm:ss")
-            dateStart.EditValue = Format(CDate(myrow("Start")), "dd/MM/yyyy")
-            timeEnd.EditValue = Format(CDate(myrow("End")), "HH:mm:ss")
-            dateEnd.EditValue = Format(CDate(myrow("End")), "dd/MM/yyyy")
+            timeStart.EditValue = CDate(myrow("Start"))
+            dateStart.EditValue = CDate(myrow("Start")).Date
+            timeEnd.EditValue = CDate(myrow("End"))
+            dateEnd.EditValue = CDate(myrow("End")).Date
             ' A null paid flag is shown as unchecked.
             If myrow("Payed") Is DBNull.Value = False Then
                 chkPayed.Checked = CType(myrow("Payed"), Boolean)
