@@ -17,7 +17,7 @@ Partial Public Class frmHRSched
         ' Appointment descriptions hold the course key as text, so every appointment whose
         ' description matches the focused row is selected.
         For iAloop = 0 To schedStorePlans.Appointments.Count - 1
-            If schedStorePlans.Appointments(iAloop).Description.ToString = gridviewSchedPlanCourses.GetDataRow(e.FocusedRowHandle)("SYSHRTRAININGEVENTS").ToString Then
+            If gridviewSchedPlanCourses.GetDataRow(e.FocusedRowHandle) IsNot Nothing AndAlso schedStorePlans.Appointments(iAloop).Description.ToString = gridviewSchedPlanCourses.GetDataRow(e.FocusedRowHandle)("SYSHRTRAININGEVENTS").ToString Then
                 schedPlans.TimelineView.SelectAppointment(schedStorePlans.Appointments(iAloop))
             End If
         Next
