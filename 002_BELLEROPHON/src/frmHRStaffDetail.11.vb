@@ -132,7 +132,11 @@ Partial Public Class frmHRStaffDetail
                     End If
                 End If
                 If Not myStaffInfo.DOB = txtDOB.Text Then
-                    UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "'" & Format(CDate(txtDOB.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID.ToString & "'")
+                    If txtDOB.Text = "" Then
+                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "NULL", "sSTAFFID='" & myStaffID.ToString & "'")
+                    Else
+                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "'" & Format(CDate(txtDOB.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID.ToString & "'")
+                    End If
                     blnChanged = True
                 End If
                 If Not myStaffInfo.ID = txtID.Text Then
@@ -193,6 +197,7 @@ Partial Public Class frmHRStaffDetail
                         Else
                             lngDepartment = 0
                         End If
+                        Dim strStartDate As String = Format(CDate(txtStartDate.Text), "MM/dd/yyyy")
                         mySQLString = "INSERT INTO s3STAFF (SYSID,STAFFID,FORENAME,SURNAME,USERID,CANSELL, ENABLED,DEPARTMENT) VALUES (" & mySysID.ToString & ",'" & mySysStaffID.ToString & "',?,?,0,'" & chkCanSell.Checked.ToString() & "','" & chkEnabled.Checked.ToString() & "'," & lngDepartment.ToString & ")"
                         ExecuteWithValues(mySQLString, txtForename.Text, txtSurname.Text)
                         'Set Department
@@ -201,13 +206,13 @@ Partial Public Class frmHRStaffDetail
                             UpdateField("s3STAFF", "DEPARTMENT", myGenDept.ToString, "STAFFID='" & mySysStaffID.ToString & "'")
                         End If
                         Dim myHRDetailID As Long = s3GBCode.GetNewSeed(myDad)
-                        ' There are 17 "?" markers: the 14 text fields from sTITLE to
+                        ' There are 19 "?" markers: the 16 text fields from sTITLE to
                         ' sERELATIONSHIP, then sNINUMBER, sUNIQUEID and sNOTES. The call below
-                        ' must pass exactly these 17 values in this order. dSTART comes from the
+                        ' must pass exactly these 19 values in this order. dSTART comes from the
                         ' start date box and dSTARTROLE from today, both month first. iBRADFORD
                         ' starts at 0.
-                        mySQLString = "INSERT INTO agHRSTAFFDETAIL (SYSHRSTAFFDETAIL, sSTAFFID, sTITLE, sHOMEPHONE, sADDRESS1, sADDRESS2, sADDRESS3, sADDRESS4, sPOSTCODE, sECONTACT, sEADDRESS1, sEADDRESS2, sEADDRESS3, sEADDRESS4, sEPOSTCODE, sERELATIONSHIP, dSTART, dSTARTROLE, sNINUMBER, iBRADFORD, sUNIQUEID, sNOTES) VALUES (" & myHRDetailID.ToString & "," & mySysStaffID.ToString & ",?,?,?,?,?,?,?,?,?,?,?,?,?,?,'" & Format(CDate(txtStartDate.Text), "MM/dd/yyyy") & "','" & Format(Now, "MM/dd/yyyy") & "',?,0,?,?)"
-                        ExecuteWithValues(mySQLString, txtTitle.Text, txtHomePhone.Text, txtAddress1.Text, txtAddress2.Text, txtAddress3.Text, txtAddress4.Text, txtPostcode.Text, txtEContact.Text, txtEAddress1.Text, txtEAddress2.Text, txtEAddress3.Text, txtEAddress4.Text, txtEPostcode.Text, txtERelationship.Text, txtNINumber.Text, txtID.Text, memoNotes.Text)
+                        mySQLString = "INSERT INTO agHRSTAFFDETAIL (SYSHRSTAFFDETAIL, sSTAFFID, sTITLE, sHOMEPHONE, sMOBILEPHONE, sEMAIL, sADDRESS1, sADDRESS2, sADDRESS3, sADDRESS4, sPOSTCODE, sECONTACT, sEADDRESS1, sEADDRESS2, sEADDRESS3, sEADDRESS4, sEPOSTCODE, sERELATIONSHIP, dSTART, dSTARTROLE, sNINUMBER, iBRADFORD, sUNIQUEID, sNOTES) VALUES (" & myHRDetailID.ToString & "," & mySysStaffID.ToString & ",?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,'" & strStartDate & "','" & Format(Now, "MM/dd/yyyy") & "',?,0,?,?)"
+                        ExecuteWithValues(mySQLString, txtTitle.Text, txtHomePhone.Text, txtMobilePhone.Text, txtEMail.Text, txtAddress1.Text, txtAddress2.Text, txtAddress3.Text, txtAddress4.Text, txtPostcode.Text, txtEContact.Text, txtEAddress1.Text, txtEAddress2.Text, txtEAddress3.Text, txtEAddress4.Text, txtEPostcode.Text, txtERelationship.Text, txtNINumber.Text, txtID.Text, memoNotes.Text)
                         ' The date of birth is optional and is written only when the box holds a
                         ' valid date.
                         If Not txtDOB.EditValue Is Nothing AndAlso IsDate(txtDOB.Text) Then
