@@ -113,7 +113,7 @@ SkipDepartment:
 
                 Case 1
                     If myStaffInfo.EmpType <> "Temp" Then
-                        UpdateField("agHRSTAFFDETAIL", "sEMPTYPE", "'Part'", "sSTAFFID='" + myStaffID.ToString + "'")
+                        UpdateField("agHRSTAFFDETAIL", "sEMPTYPE", "'Temp'", "sSTAFFID='" + myStaffID.ToString + "'")
                     End If
                 Case 2
                     If myStaffInfo.EmpType <> "Contract" Then
