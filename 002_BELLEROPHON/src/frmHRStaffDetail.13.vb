@@ -424,7 +424,7 @@ Partial Public Class frmHRStaffDetail
     Private Sub bttnUpdateLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnUpdateLevel.Click
         Dim myRow As DataRow = gridviewTraining.GetDataRow(gridviewTraining.FocusedRowHandle)
 
-        If Not comboCurrLvl.SelectedText = "" Then
+        If Not comboCurrLvl.Text = "" Then
             Try
 
                 ' A row with no staff-training key has nothing to update.
