@@ -99,7 +99,9 @@ Partial Public Class frmHRStaffDetail
         Dim myBmp As Bitmap
         ' The captured image is scaled to the picture box size, not kept at sensor resolution.
         myBmp = New Bitmap(myPrint, picPrint.Width, picPrint.Height)
+        Dim oldImage As Image = picPrint.Image
         picPrint.Image = myBmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         picPrint.Update()
         ReleaseDC(0, iDC)
         ' The template is extracted from the same raw image that was just displayed.
@@ -113,10 +115,10 @@ Partial Public Class frmHRStaffDetail
     Private Sub InsertTemplate(ByVal Field As String, ByVal myTemp As Object, ByVal staffID As String, ByVal size As Short)
         Dim myLen As Short
         Try
-            ' Visual Basic array bounds are inclusive, so mByte holds size + 1 bytes. Bytes not
-            ' copied stay zero and are still converted below.
-            Dim mByte(size) As Byte
-            Array.Copy(myTemp, mByte, size - 1)
+            ' Visual Basic array bounds are inclusive, so an upper bound of size - 1 gives mByte
+            ' exactly size bytes, all of which are copied and converted below.
+            Dim mByte(size - 1) As Byte
+            Array.Copy(myTemp, mByte, size)
 
             Dim mTempString As String = ByteToString(mByte)
 
@@ -180,8 +182,8 @@ Partial Public Class frmHRStaffDetail
 #Region "Login Card"
     Private Sub bttnBarcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnBarcode.Click
         Try
-            ' This guards against a second print while one runs. Only the success path enables the
-            ' button again; the Catch leaves it disabled.
+            ' This guards against a second print while one runs. Both the success path and the
+            ' Catch enable the button again.
             bttnBarcode.Enabled = False
             Dim crRPT As New ReportDocument
             crRPT.Load("\\reportserver.example\Reports\StaffLoginCard.rpt", OpenReportMethod.OpenReportByDefault)
@@ -200,6 +202,7 @@ Partial Public Class frmHRStaffDetail
             ' ExecuteScalar return Nothing, ToString throws, and the Catch shows the printing
             ' error.
             mySelection = "{s3STAFF.SYSID} =" & myExec.ExecuteScalar.ToString
+            crRPT.RecordSelectionFormula = mySelection
             myViewer.crRPT.SelectionFormula = mySelection
             myViewer.crRPT.RefreshReport()
             ' This prints one collated copy. Start and end page 0 print every page.
@@ -207,6 +210,7 @@ Partial Public Class frmHRStaffDetail
             bttnBarcode.Enabled = True
         Catch ex As Exception
             cMsgBoxOK("OK", "There Was An Error Printing The Sign-In Barcode", "Error")
+            bttnBarcode.Enabled = True
         End Try
     End Sub
 
@@ -265,7 +269,7 @@ Partial Public Class frmHRStaffDetail
 
 #Region "Leave"
     Private Sub comboDateStart_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboDateStart.EditValueChanged
-        If CDate(comboDateStart.EditValue).Day = CDate(comboDateEnd.EditValue).Day Then
+        If CDate(comboDateStart.EditValue).Date = CDate(comboDateEnd.EditValue).Date Then
             radioDay.Visible = True
         Else
             radioDay.Visible = False
@@ -273,7 +277,7 @@ Partial Public Class frmHRStaffDetail
     End Sub
 
     Private Sub comboDateEnd_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboDateEnd.EditValueChanged
-        If CDate(comboDateStart.EditValue).Day = CDate(comboDateEnd.EditValue).Day Then
+        If CDate(comboDateStart.EditValue).Date = CDate(comboDateEnd.EditValue).Date Then
             radioDay.Visible = True
         Else
             radioDay.Visible = False
@@ -284,9 +288,9 @@ Partial Public Class frmHRStaffDetail
 
 #Region "Contact"
     Private Sub bttnRemovePhone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnRemovePhone.Click
-        ' The grid row handle is used as the table row index. This only holds while the grid shows
-        ' rows in table order, unsorted and unfiltered.
-        myPhoneTable.Rows(gridviewEPhone.FocusedRowHandle).Delete()
+        ' The focused grid row is mapped back to its table row, so sorting or filtering the grid
+        ' does not change which row is removed.
+        gridviewEPhone.GetDataRow(gridviewEPhone.FocusedRowHandle).Delete()
         blnEPhoneChanged = True
     End Sub
 
