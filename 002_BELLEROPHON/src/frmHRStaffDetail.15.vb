@@ -93,12 +93,12 @@ Partial Public Class frmHRStaffDetail
 
     Private Sub bttnApplyTemplate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bttnApplyTemplate.Click
         Try
-            ' Hiding the panel runs pnlTemplateHour_VisibleChanged at once, which rebuilds the
-            ' week list from arrStaffSched as it stands before the assignment below.
-            pnlSchedTemplate.Visible = False
-
             ' populate the array
             arrStaffSched = arrTemplate
+
+            ' Hiding the panel runs pnlTemplateHour_VisibleChanged at once, which rebuilds the
+            ' week list from arrStaffSched as assigned above.
+            pnlSchedTemplate.Visible = False
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Applying The Template", "Error", False, False)
         End Try
@@ -111,7 +111,7 @@ Partial Public Class frmHRStaffDetail
         ' While the form is loading, the date is taken as given.
         If blnLoading = False Then
             'set to the first day in the week (always monday)
-            If dateWeek.DateTime > Format(Now, "dd/MM/yyyy") Then
+            If dateWeek.DateTime > Now.Date Then
                 dateWeek.DateTime = Now
             End If
             ' Sunday counts as the end of the week, so it moves back 6 days. A Thursday moves back
@@ -141,6 +141,8 @@ Partial Public Class frmHRStaffDetail
     Private Sub comboCurrLvl_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles comboCurrLvl.ButtonClick
         ' Only the Up button saves the level.
         If e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Up Then
+            Dim focusedRow As DataRow = gridviewTraining.GetDataRow(gridviewTraining.FocusedRowHandle)
+            If focusedRow Is Nothing Then Exit Sub
             ' The level is stored in sNOTES on every training attendance row for this staff member
             ' with this course name.
             myExecString = "UPDATE agHRSTAFFATTENDANCE SET sNOTES=?" & _
@@ -160,10 +162,8 @@ Partial Public Class frmHRStaffDetail
             myExec.ExecuteNonQuery()
             myExec.Parameters.Clear()
 
-            ' The focused row handle is used directly as the row index in the bound table, so the
-            ' two must stay in the same order.
-            Dim iTempTable As DataTable = gridTraining.DataSource
-            iTempTable.Rows(gridviewTraining.FocusedRowHandle).Item("Level") = comboCurrLvl.Text
+            ' The focused data row is updated directly, so grid sorting or filtering does not matter.
+            focusedRow.Item("Level") = comboCurrLvl.Text
         End If
     End Sub
 
