@@ -178,7 +178,8 @@ Partial Public Class frmHRStaffDetail
     ''' <summary>
     ''' Keeps each day's times in order while a value is being entered or set. e.NewValue is the
     ''' proposed value, and the sender still holds the old one. e.Cancel is never set, so the change
-    ''' always goes through and only the other editors are moved.
+    ''' always goes through. A lunch time outside the working day is replaced in e.NewValue;
+    ''' otherwise only the other editors are moved.
     ''' </summary>
     Private Sub timeFinFriday_EditValueChanging(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles _
         timeStartFriday.EditValueChanging, timeStartThursday.EditValueChanging, timeStartMonday.EditValueChanging, timeStartTuesday.EditValueChanging, _
@@ -286,8 +287,8 @@ Partial Public Class frmHRStaffDetail
                             'lunch start must be after timeStart
                             Dim timeStartSelected As DevExpress.XtraEditors.TimeEdit
                             timeStartSelected = pnlTimes.Controls("timeStart" & Mid(sender.name, 15))
-                            If FixTime(timeStartSelected.Time).CompareTo(FixTime(e.NewValue)) < 0 Then
-                                sender.EditValue = FixTime(timeStartSelected.EditValue)
+                            If FixTime(timeStartSelected.Time).CompareTo(FixTime(e.NewValue)) > 0 Then
+                                e.NewValue = FixTime(timeStartSelected.EditValue)
                             End If
                         End If
                     Else
@@ -302,7 +303,7 @@ Partial Public Class frmHRStaffDetail
                             Dim timeFinSelected As DevExpress.XtraEditors.TimeEdit
                             timeFinSelected = pnlTimes.Controls("timeFin" & Mid(sender.name, 13))
                             If FixTime(timeFinSelected.Time).CompareTo(FixTime(e.NewValue)) < 0 Then
-                                sender.EditValue = FixTime(timeFinSelected.EditValue)
+                                e.NewValue = FixTime(timeFinSelected.EditValue)
                             End If
                         End If
                     End If
