@@ -220,12 +220,16 @@ Partial Public Class frmHRStaffDetail
                     myRemoveControl = bttnRemoveVoc
             End Select
             ' A negative handle means no data row is focused, for example an empty grid or a group
-            ' row. Otherwise the handle is used as the row's position in the table.
+            ' row. Otherwise the view supplies the data row behind that handle.
             If sender.FocusedRowHandle >= 0 Then
-                Dim myRow As DataRow = myTable.Rows(sender.FocusedRowHandle)
+                Dim myRow As DataRow = sender.GetDataRow(sender.FocusedRowHandle)
                 CType(myPnlControl.Controls("txtSubject" & myPanel), TextEdit).EditValue = myRow("sSUBJECT")
                 CType(myPnlControl.Controls("txtLevel" & myPanel), TextEdit).EditValue = myRow("sLEVEL")
-                CType(myPnlControl.Controls("dateeditAttained" & myPanel), DateEdit).DateTime = myRow("dDATEATTAINED")
+                If IsDBNull(myRow("dDATEATTAINED")) Then
+                    CType(myPnlControl.Controls("dateeditAttained" & myPanel), DateEdit).EditValue = Nothing
+                Else
+                    CType(myPnlControl.Controls("dateeditAttained" & myPanel), DateEdit).DateTime = myRow("dDATEATTAINED")
+                End If
                 If sender.Name = "gridviewEducation" Then
                     comboLocationEd.EditValue = myRow("sLOCATION")
                 End If
