@@ -158,7 +158,7 @@ Partial Public Class frmHRStaffDetail
                 Editbttn.Enabled = True
 
             Case "Save"
-                bEnabled = True
+                bEnabled = False
 
                 Try
                     'Check if all required information has been entered.
@@ -245,7 +245,7 @@ Partial Public Class frmHRStaffDetail
                         Else
 
                             'Editiing existing sSS qualification
-                            Dim row As DataRow = Table.Rows(grid.FocusedRowHandle)
+                            Dim row As DataRow = grid.GetDataRow(grid.FocusedRowHandle)
 
                             row("sLOCATION") = sLocation
                             row("sSUBJECT") = CType(pnl.Controls("txtSubject" & sPanel), DevExpress.XtraEditors.TextEdit).EditValue
@@ -266,7 +266,7 @@ Partial Public Class frmHRStaffDetail
                             myExec.Parameters.AddWithValue("?", Convert.ToString(CType(pnl.Controls("txtLevel" & sPanel), DevExpress.XtraEditors.TextEdit).EditValue))
                             myExec.Parameters.AddWithValue("?", If(sLocation, ""))
                             myExec.Parameters.AddWithValue("?", CType(pnl.Controls("dateeditAttained" & sPanel), DevExpress.XtraEditors.DateEdit).DateTime.Date)
-                            myExec.Parameters.AddWithValue("?", Table.Rows(grid.FocusedRowHandle)("SYSHRSTAFFTANDD"))
+                            myExec.Parameters.AddWithValue("?", row("SYSHRSTAFFTANDD"))
                             myExec.ExecuteNonQuery()
                             myExec.Parameters.Clear()
 
@@ -275,6 +275,7 @@ Partial Public Class frmHRStaffDetail
                         ' error the panel stays in Save state.
                         sender.text = "New"
                         Editbttn.Text = "Edit"
+                        bEnabled = True
                     Else
                         s3GBCode.cMsgBoxOK("OK", "Please enter all of the required data.", "Error", False, False)
                     End If
@@ -285,7 +286,7 @@ Partial Public Class frmHRStaffDetail
 
         End Select
 
-        ' After New the grid is locked and the fields opened; after Save the reverse, so the user
+        ' After New the grid is locked and the fields opened; after a successful Save the reverse, so the user
         ' cannot change rows mid-entry.
         grid.GridControl.Enabled = bEnabled
         Removebttn.Visible = bEnabled
@@ -338,13 +339,14 @@ Partial Public Class frmHRStaffDetail
                     myExec.CommandText = myExecString
                     myExec.Connection = myDad.myOleConnection
                     myExec.Parameters.Clear()
-                    myExec.Parameters.AddWithValue("?", table.Rows(grid.FocusedRowHandle)("SYSHRSTAFFTANDD"))
+                    Dim delRow As DataRow = grid.GetDataRow(grid.FocusedRowHandle)
+                    myExec.Parameters.AddWithValue("?", delRow("SYSHRSTAFFTANDD"))
                     myExec.ExecuteNonQuery()
                     myExec.Parameters.Clear()
 
                     ' The local row is removed after the database delete, so a failed delete
                     ' leaves both in step.
-                    table.Rows.RemoveAt(grid.FocusedRowHandle)
+                    table.Rows.Remove(delRow)
 
                 ElseIf grid Is gridviewEducation And grid.GroupCount > 0 Then
                     'Check if a group row is highlighted and if so remove all records in that group.
@@ -496,7 +498,7 @@ Partial Public Class frmHRStaffDetail
             Next
             ' A negative handle means a group row or nothing is focused; the current text is kept
             ' then.
-            If gridviewEducation.FocusedRowHandle >= 0 Then comboLocationEd.EditValue = tableEducation.Rows(gridviewEducation.FocusedRowHandle)("sLOCATION")
+            If gridviewEducation.FocusedRowHandle >= 0 Then comboLocationEd.EditValue = gridviewEducation.GetDataRow(gridviewEducation.FocusedRowHandle)("sLOCATION")
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "There was an error populating the qualification locations.", "Error", False, False)
         End Try
