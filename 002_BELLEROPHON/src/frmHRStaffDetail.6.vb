@@ -2,9 +2,10 @@ Imports System.IO
 Partial Public Class frmHRStaffDetail
   Inherits DevExpress.XtraEditors.XtraForm
   Private Sub PopStaffInfo()
+    Dim myRec As New ADODB.Recordset
     Try
-      ' The WHERE clause tests the HR detail table, so a staff member with no agHRSTAFFDETAIL row
-      ' returns no record and the form fields are left as they were. Single quotes in the ID are
+      ' The WHERE clause tests the staff table, so a staff member with no agHRSTAFFDETAIL row
+      ' still returns a record with the HR detail columns null. Single quotes in the ID are
       ' doubled so it stays inside the SQL literal.
       mySQLString = "SELECT s3STAFF.MOBILENO, s3STAFF.FORENAME, s3STAFF.SURNAME, s3STAFF.ROLE, s3STAFF.DIVISION, " _
                                 & "s3STAFF.CANSELL, s3STAFFDEPARTMENTS.DEPARTMENT, s3STAFF.RETAILOUTLET, s3STAFF.LINEMNGID, " _
@@ -15,9 +16,8 @@ Partial Public Class frmHRStaffDetail
                                 & "ON s3STAFF.DEPARTMENT = s3STAFFDEPARTMENTS.SYSID " _
                                 & "LEFT OUTER JOIN agHRSTAFFDETAIL " _
                                 & "ON s3STAFF.STAFFID = agHRSTAFFDETAIL.sSTAFFID " _
-                                & "WHERE agHRSTAFFDETAIL.sSTAFFID = '" & Replace(myStaffID, "'", "''") & "'"
+                                & "WHERE s3STAFF.STAFFID = '" & Replace(myStaffID, "'", "''") & "'"
 
-      Dim myRec As New ADODB.Recordset
       ' Cursor type 1 is a keyset cursor. It gives a real RecordCount, where a forward-only cursor
       ' would report -1 and the test below would never pass.
       myRec.Open(mySQLString, myDad.myConnection, 1, -1, -1)
@@ -256,6 +256,7 @@ Partial Public Class frmHRStaffDetail
     Catch ex As Exception
 
       ' Any failure above lands here. Fields set before the failure keep their new values.
+      If (myRec.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then myRec.Close()
       s3GBCode.cMsgBoxOK("OK", "There Was An Error Populating The Staff Member's Information", "Error", False, False)
 
     End Try
@@ -284,7 +285,9 @@ Partial Public Class frmHRStaffDetail
       End With
       myStream = Nothing
       myFile = New FileStream(s3GBCode.cnstFILEPATH & "newtemp.jpg", System.IO.FileMode.Open, IO.FileAccess.Read)
-      myRetImage = Image.FromStream(myFile)
+      Using myTmpImage As Image = Image.FromStream(myFile)
+        myRetImage = New Bitmap(myTmpImage)
+      End Using
       myFile.Close()
     End If
     myRec.Close()
