@@ -182,6 +182,9 @@ Partial Public Class frmHRStaffDetail
             ' Unauthorised absence shows the total only.
             Me.lblTotUnauth.Text = MyDouble(0).ToString()
         Catch ex As Exception
+            If MyAttendanceRecords IsNot Nothing AndAlso MyAttendanceRecords.State = ObjectStateEnum.adStateOpen Then
+                MyAttendanceRecords.Close()
+            End If
             ' Any failure leaves the table and calendar holding only the records read before it.
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Populating The Staff Member's Attendance", "Error", False, False)
         End Try
