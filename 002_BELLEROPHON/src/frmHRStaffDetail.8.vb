@@ -286,6 +286,8 @@ Partial Public Class frmHRStaffDetail
 
             End While
 
+            myReader.Close()
+
 
             ' The same load serves two lists. With the template panel hidden the rows are the
             ' staff schedule, otherwise they are the template.
@@ -300,7 +302,7 @@ Partial Public Class frmHRStaffDetail
             ' it.
             If Me.comboWeek.Properties.Items.Count > 0 Then
                 If comboWeek.SelectedIndex = 0 Then
-                    GetTimesFromArray(arrTemplate, comboWeek.SelectedIndex + 1)
+                    GetTimesFromArray(arrTimes, comboWeek.SelectedIndex + 1)
                 Else
                     comboWeek.SelectedIndex = 0
                 End If
@@ -404,10 +406,10 @@ Partial Public Class frmHRStaffDetail
             ' A start date before the week-start date gives a negative difference; Math.Floor
             ' still yields a remainder from 0 to nWeekCount - 1. For example, -1 weeks with 3
             ' weeks gives -1 - 3 * -1 = 2. Ten weeks on with 3 weeks gives 10 - 3 * 3 = 1.
-            intRtn = DateDiff(DateInterval.WeekOfYear, dDateStart, dDateFinish) - nWeekCount * Math.Floor(DateDiff(DateInterval.WeekOfYear, dDateStart, dDateFinish) / nWeekCount)
+            intRtn = DateDiff(DateInterval.WeekOfYear, dDateStart, dDateFinish) - nWeekCount * Math.Floor(DateDiff(DateInterval.WeekOfYear, dDateStart, dDateFinish) / nWeekCount) + 1
 
-            ' A remainder of 0 is reported as week 1, so the result always lies between 1 and
-            ' nWeekCount - 1, or is 1.
+            ' The remainder is raised by one, so a remainder of 0 is week 1 and the result always
+            ' lies between 1 and nWeekCount.
             If intRtn = 0 Then
                 intRtn = 1
             End If
