@@ -155,8 +155,8 @@ Partial Public Class frmHRStaffDetail
             If dblDays < DateDiff(DateInterval.Day, Now.AddYears(-1), Now, , ) Then
                 'Start date not last year
 
-                If dtStartLeave.Month < Now.Month Then
-                    'Start date before this month and not last year
+                If dtStartLeave.Month < Now.Month OrElse (dtStartLeave.Month = Now.Month AndAlso dtStartLeave.Year = Now.Year) Then
+                    'Start date in or before this month and not last year
                     If Now.Month >= 5 And dtStartLeave.Month < 5 Then
                         dblTotalEntitle = 20
                     Else
@@ -170,10 +170,9 @@ Partial Public Class frmHRStaffDetail
                         End If
                     End If
                 Else
-                    ' When the start month equals the current month, neither branch assigns
-                    ' anything. The total then stays 0 before the carried-over amount is added.
-                    If dtStartLeave.Month > Now.Month Then
-                        'Start date after this month and not last year
+                    ' A start in a later month, or in this month of last year, reaches this branch.
+                    If dtStartLeave.Month >= Now.Month Then
+                        'Start date in or after this month last year
                         If Now.Month < 5 And dtStartLeave.Month >= 5 Then
                             dblTotalEntitle = Math.Round(DateDiff(DateInterval.Day, dtStartLeave, CDate("01/05/" & Now.Year.ToString), , ) / 365 * 20, 1)
                         Else
@@ -338,8 +337,8 @@ Partial Public Class frmHRStaffDetail
             End If
         End If
         If chkPayed.Checked Then
-            ' Only the exact text "0" blocks here.
-            If lblEntitleLeft.Text = "0" Then
+            ' Only the exact text "0" or an empty label blocks here.
+            If lblEntitleLeft.Text = "0" OrElse lblEntitleLeft.Text = "" Then
                 s3GBCode.cMsgBoxOK("OK", "Staff Member Does Not Have Any More Leave Entitlement", "Error", False, False)
                 flgStop = True
             Else
@@ -435,7 +434,7 @@ Partial Public Class frmHRStaffDetail
                 CreateAttendanceTableAndPopGrid()
 
                 'Update Leave Entitlement
-                mySQLString = "UPDATE agHRSTAFFATTENDANCE SET iLEAVENTITLEMENT=" + (CDbl(lblTotalEntitle.Text) - myUsedEntitle).ToString + " WHERE sSTAFFID=?"
+                mySQLString = "UPDATE agHRSTAFFDETAIL SET iLEAVEENTITLEMENT=" + (CDbl(lblTotalEntitle.Text) - myUsedEntitle).ToString + " WHERE sSTAFFID=?"
                 myExec.CommandText = mySQLString
                 myExec.Connection = myDad.myOleConnection
                 myExec.Parameters.Clear()
@@ -542,8 +541,8 @@ Partial Public Class frmHRStaffDetail
 
                 rsADO.MoveNext()
             Loop
-            rsADO.Close()
         End If
+        rsADO.Close()
 
         ' Element 0 is never reported below zero.
         If dblTotal(0) < 0 Then
