@@ -222,7 +222,9 @@ Public Class frmHRTimeAndAttendance
                 If myDr.Item("IMAGE") IsNot System.DBNull.Value Then
                     dta = myDr.Item("IMAGE")
                     Dim str As New System.IO.MemoryStream(dta)
-                    imageToDisplay = New Bitmap(Image.FromStream(str))
+                    Dim loadedImage As Image = Image.FromStream(str)
+                    imageToDisplay = New Bitmap(loadedImage)
+                    loadedImage.Dispose()
                     str.Close()
                     str.Dispose()
                 Else
@@ -233,6 +235,7 @@ Public Class frmHRTimeAndAttendance
                 ' The image is scaled to 50 pixels high while keeping its aspect ratio. A 150 x
                 ' 138 placeholder becomes 54 x 50, since 150 * 50 / 138 = 54.3.
                 tempImage = New Bitmap(imageToDisplay, CInt(imageToDisplay.Width * (50 / imageToDisplay.Height)), 50)
+                imageToDisplay.Dispose()
 
                 Dim newrow As DataRow = myAttendTable.NewRow
 
@@ -284,6 +287,8 @@ Public Class frmHRTimeAndAttendance
                 myAttendTable.Rows.Add(newrow)
 
             End While
+            myDr.Close()
+            myCmd.Dispose()
 
         Catch ex As Exception
             ' Rows added before a failure stay in the table.
@@ -588,18 +593,20 @@ Public Class frmHRTimeAndAttendance
                         ' Max Away Time is compared in hours, again on the time of day only. With
                         ' the default of 15, a movement at 07:00 turns unauthorised from 23:00.
                         If (DateDiff(DateInterval.Hour, CDate(Format(CDate(myRow.Item("Time")), "HH:mm:ss")), CDate(Format(Now, "HH:mm:ss"))) > myAwayMax) Then
-                            ' The away record runs from the last movement time to today's finish
-                            ' time.
-                            mySQLString = "INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE) VALUES (" _
-                                           & s3GBCode.GetNewSeed(myDad).ToString & ",?,'" _
-                                           & Format(Now, "MM/dd/yyyy") & " " & Format(myRow.Item("Time"), "HH:mm:ss") & "','" _
-                                           & Format(Now, "MM/dd/yyyy") & " " & Format(myRow.Item("Finish"), "HH:mm:ss") & "','Unauthorised')"
+                            If myRow.Item("Attendance").ToString = "" Then
+                                ' The away record runs from the last movement time to today's finish
+                                ' time.
+                                mySQLString = "INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE) VALUES (" _
+                                               & s3GBCode.GetNewSeed(myDad).ToString & ",?,'" _
+                                               & Format(Now, "MM/dd/yyyy") & " " & Format(myRow.Item("Time"), "HH:mm:ss") & "','" _
+                                               & Format(Now, "MM/dd/yyyy") & " " & Format(myRow.Item("Finish"), "HH:mm:ss") & "','Unauthorised')"
 
-                            Dim myInsert As New OleDb.OleDbCommand(mySQLString, myDad.myOleConnection)
-                            myInsert.Parameters.AddWithValue("?", gridviewAttend.GetDataRow(e.RowHandle)("Staff ID"))
-                            myInsert.ExecuteNonQuery()
+                                Dim myInsert As New OleDb.OleDbCommand(mySQLString, myDad.myOleConnection)
+                                myInsert.Parameters.AddWithValue("?", gridviewAttend.GetDataRow(e.RowHandle)("Staff ID"))
+                                myInsert.ExecuteNonQuery()
 
-                            myRow.Item("Attendance") = "Unauthorised"
+                                myRow.Item("Attendance") = "Unauthorised"
+                            End If
 
                             myBrush = e.Cache.GetGradientBrush(e.Bounds, System.Drawing.Color.Red, System.Drawing.Color.White, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
 
@@ -611,7 +618,11 @@ Public Class frmHRTimeAndAttendance
 
                 End Select
             End If
-            e.Handled = True
+            If myBrush IsNot Nothing Then
+                e.Graphics.FillRectangle(myBrush, e.Bounds)
+                e.Appearance.DrawString(e.Cache, gridviewAttend.GetCardCaption(e.RowHandle), e.Bounds)
+                e.Handled = True
+            End If
         Catch ex As System.Exception
 
         End Try
@@ -768,7 +779,7 @@ Public Class frmHRTimeAndAttendance
             End If
             If comboDepts.EditValue <> "" Then
                 blnFilter = True
-                myFilter = myFilter & "AND Department =? "
+                myFilter = myFilter & "AND s3STAFFDEPARTMENTS.DEPARTMENT =? "
                 myFilterParams.Add(comboDepts.EditValue)
             End If
 
@@ -801,6 +812,9 @@ Public Class frmHRTimeAndAttendance
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("OK", "There Was An Error Filtering Staff Movements", "Error", False, False)
+            blnFilter = False
+            myFilter = ""
+            myFilterParams.Clear()
         End Try
 
     End Sub

@@ -15,6 +15,7 @@ Namespace DevExpress.XtraGrid.Views.Card
         Public ReadOnly Property Cache As DevExpress.Utils.Drawing.GraphicsCache
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public Property Handled As Boolean
     End Class
 
@@ -39,6 +40,12 @@ Namespace DevExpress.XtraGrid.Views.Card
                 Return True
             End Get
         End Property
+
+        ' The caption is the text of the card's row indicator.
+        Public Function GetCardCaption(rowHandle As Integer) As String
+            If Surface Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= Surface.RowCount Then Return ""
+            Return CStr(Surface.Rows(rowHandle).HeaderCell.Value)
+        End Function
 
         Friend Overrides Sub PaintCell(e As DataGridViewCellPaintingEventArgs)
             If e.RowIndex < 0 Then Return
