@@ -60,12 +60,13 @@ Public Class frmHelpDeskHelpMe
         ' The job number is taken before the staff lookup, so a number is used up even when no
         ' staff row is found.
         Dim iJobNo As Long = GetNewCustServSeed()
+        If iJobNo = 0 Then Exit Sub
         Dim newKey As Long = 0
         Dim tmpRec As New ADODB.Recordset
 
         tmpRec.Open("SELECT SYSID,FORENAME,SURNAME FROM s3STAFF WHERE USERid=" & myDad.UserId.ToString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
-        ' Job rows are written only when the current user has an s3STAFF row. The e-mail and alert
-        ' steps further down run either way.
+        ' Job rows are written only when the current user has an s3STAFF row. Without one, the
+        ' e-mail and alert steps further down are not run either.
         If tmpRec.RecordCount > 0 Then
             Dim iTypeList As Integer
             Dim sWhere As String = ""
@@ -149,6 +150,7 @@ Public Class frmHelpDeskHelpMe
                 End If
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Inserting the Job Information.", "Error", False, False)
+                tmpRec.Close()
                 Exit Sub
             End Try
 
@@ -192,11 +194,15 @@ Public Class frmHelpDeskHelpMe
             sql.CommandText = tmpSQL
             sql.Connection = myDad.myOleConnection
             sql.ExecuteNonQuery()
+        Else
+            tmpRec.Close()
+            Exit Sub
         End If
+        tmpRec.Close()
 
+        Dim myRS As New ADODB.Recordset
         Try
             'Send User a confirmation email
-            Dim myRS As New ADODB.Recordset
             Dim sEmail As String = ""
             Dim sSubject As String = "A New Job Request (No:" & iJobNo.ToString & ") has been logged for you"
             Dim sBody As String = ""
@@ -314,6 +320,7 @@ Public Class frmHelpDeskHelpMe
             End If
             myRS.Close()
         Catch ex As Exception
+            If myRS.State <> 0 Then myRS.Close()
             s3GBCode.cMsgBoxOK("Ok", "There was an Error Sending the Email Confirmation.", "Error", False, False)
         End Try
 
@@ -491,6 +498,15 @@ Public Class frmHelpDeskHelpMe
     ''' </summary>
     Private Sub PopITTab()
 
+        While Me.flowTypes.Controls.Count > 0
+            Dim oldPanel As Control = Me.flowTypes.Controls(0)
+            Dim oldFont As Font = Nothing
+            For Each child As Control In oldPanel.Controls
+                If TypeOf child Is DevExpress.XtraEditors.LabelControl Then oldFont = child.Font
+            Next
+            oldPanel.Dispose()
+            If oldFont IsNot Nothing Then oldFont.Dispose()
+        End While
         Me.flowTypes.Controls.Clear()
         Me.txtNotes.Text = ""
         Dim tmpRs As New ADODB.Recordset
@@ -575,8 +591,8 @@ Public Class frmHelpDeskHelpMe
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Loading the Type Lists.", "Error", False, False)
             End Try
-            tmpRs.Close()
         End If
+        tmpRs.Close()
     End Sub
 
     Private Sub PopComboBox(ByVal myWhere As String, ByVal myComboList As DevExpress.XtraEditors.ComboBoxEdit)
@@ -590,8 +606,8 @@ Public Class frmHelpDeskHelpMe
                 myComboList.Properties.Items.Add(tmpRs.Fields("sDESC").Value)
                 tmpRs.MoveNext()
             Next
-            tmpRs.Close()
         End If
+        tmpRs.Close()
     End Sub
 
     Private Sub PopCheckList(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String, ByVal myCheck As DevExpress.XtraEditors.CheckedListBoxControl)
@@ -606,8 +622,8 @@ Public Class frmHelpDeskHelpMe
                 myCheck.Items.Add(lstItm)
                 tmpRs.MoveNext()
             Next
-            tmpRs.Close()
         End If
+        tmpRs.Close()
     End Sub
 
     Private Sub radiogroupRequest_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radiogroupRequest.SelectedIndexChanged
