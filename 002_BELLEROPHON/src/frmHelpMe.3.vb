@@ -72,8 +72,9 @@ Partial Public Class frmHelpMe
                     ' This is set once s3USER is updated and before the server login change, so it
                     ' follows the table even if ALTER LOGIN fails.
                     myDad.UserPass = txtPass1.Text
+                    Dim frmX As frmBellerophon = Nothing
                     Try
-                        Dim frmX As New frmBellerophon
+                        frmX = New frmBellerophon
                         ' ALTER LOGIN runs on a separate connection opened on a new frmBellerophon
                         ' instance.
                         Dim MyConnection As String = "Provider=sqloledb;User ID=<user>; pwd=<password>; Data Source=" & cnstSERVERNAME & "; Initial Catalog=" & cnstDBNAME & ";Trusted_Connection=True;"
@@ -93,6 +94,12 @@ Partial Public Class frmHelpMe
                         cMsgBoxOK("Ok", "Your password has been changed.", "Update Complete", False, False)
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error Updating Login Details to SQL SERVER", "Error", False, False)
+                    Finally
+                        If frmX IsNot Nothing Then
+                            If frmX.myConnection.State <> 0 Then frmX.myConnection.Close()
+                            frmX.myOleConnection.Close()
+                            frmX.Dispose()
+                        End If
                     End Try
 
                     ' Both boxes are cleared whether or not the server login change worked.
@@ -132,11 +139,11 @@ Partial Public Class frmHelpMe
     End Sub
 
     Private Sub PopSystemType(ByVal myCboxName As ComboBox)
+        Dim rsMvt As New ADODB.Recordset
         Try
 
             Dim myMvt As Integer
             Dim recCount As Long
-            Dim rsMvt As New ADODB.Recordset
             Dim strSQL As String
             strSQL = "SELECT SYSID,hSYSTEMTYPE FROM s3ITHELPDESKSYSTEMTYPE ORDER BY hSYSTEMTYPE"
             ' Cursor type 1 is a keyset cursor, which supplies RecordCount. A forward-only cursor
@@ -166,16 +173,17 @@ Partial Public Class frmHelpMe
             rsMvt.Close()
 
         Catch ex As Exception
+            If rsMvt.State <> 0 Then rsMvt.Close()
             cMsgBoxOK("Ok", "Error Populating System Type.", "Error", False, False)
         End Try
     End Sub
 
     Private Sub PopAffectedSystem(ByVal myCboxName As ComboBox)
+        Dim rsMvt As New ADODB.Recordset
         Try
 
             Dim myMvt As Integer
             Dim recCount As Long
-            Dim rsMvt As New ADODB.Recordset
             Dim strSQL As String
             strSQL = "SELECT SYSID,hSYSTEM FROM s3ITHELPDESKSYSTEM ORDER BY hSYSTEM"
             rsMvt.Open(strSQL, myDad.myConnection, 1, -1)
@@ -197,6 +205,7 @@ Partial Public Class frmHelpMe
             rsMvt.Close()
 
         Catch ex As Exception
+            If rsMvt.State <> 0 Then rsMvt.Close()
             cMsgBoxOK("Ok", "Error Populating Affected System.", "Error", False, False)
         End Try
     End Sub
@@ -232,8 +241,8 @@ Partial Public Class frmHelpMe
     End Sub
 
     ''' <summary>
-    ''' Four separate Try blocks run in turn. The e-mail and both alerts still go out when the
-    ''' insert failed, quoting whatever zJobNo holds.
+    ''' Four separate Try blocks run in turn. The e-mail and both alerts go out only once the
+    ''' insert has run.
     ''' </summary>
     Private Sub SaveRequest()
         Dim strSQL As String = ""
@@ -258,6 +267,7 @@ Partial Public Class frmHelpMe
             rsQuery.Close()
 
             zIDSeed = GetNewITHelpSeed(myDad)
+            If zIDSeed = 0 Then Exit Sub
             zJobNo = zIDSeed.ToString
 
             ' The stored note takes the form "(dd/MM/yyyy at HH:mm)-USERNAME notes", with the name
@@ -271,8 +281,8 @@ Partial Public Class frmHelpMe
 
             zTypeLookUP = "SELECT SYSID FROM s3STAFF WHERE USERid=" & myDad.UserId.ToString
             rsQuery.Open(zTypeLookUP, myDad.myConnection, 1, -1)
-            ' Without a staff row for the user nothing is inserted and no message shows, yet the
-            ' e-mail and alerts below still go out.
+            ' Without a staff row for the user nothing is inserted, no message shows and the
+            ' e-mail and alerts below are not sent.
             If rsQuery.RecordCount > 0 Then
                 zLogMeInId = rsQuery.Fields("SYSID").Value
 
@@ -281,9 +291,9 @@ Partial Public Class frmHelpMe
                 strSQL += " (SYSID,hTIME,hDATE,hREQUESTFROM,hSYSTEMTYPE,hAFFECTEDSYSTEM,hSTATUS,hNOTES,hLOGGEDBY,hLASTUPDATEBY,hLASTDATE,hLASTTIME) VALUES "
                 strSQL += "(" & zJobNo & ",'"
                 strSQL += lblTime.Text & "','"
-                ' lblDate holds day-first text. CDate reads it back in the current culture before
+                ' lblDate holds day-first text. It is read back with the same day-first pattern before
                 ' it is written month-first for the database.
-                strSQL += Format(CDate(lblDate.Text), "MM/dd/yyyy") & "',"
+                strSQL += Format(DateTime.ParseExact(lblDate.Text, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "',"
                 strSQL += zLogMeInId.ToString & ","
                 strSQL += zTypeId.ToString & "," & zAffectLookUp.ToString & ","
                 strSQL += zStatus.ToString & ","
@@ -291,7 +301,7 @@ Partial Public Class frmHelpMe
                 ' and the notes never enter the SQL text.
                 strSQL += "?,"
                 strSQL += Str(myDad.UserId) & "," & Str(myDad.UserId) & ",'"
-                strSQL += Format(CDate(lblDate.Text), "MM/dd/yyyy") & "','"
+                strSQL += Format(DateTime.ParseExact(lblDate.Text, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "','"
                 strSQL += lblTime.Text & "')"
 
                 mycomm.CommandText = strSQL
@@ -299,15 +309,20 @@ Partial Public Class frmHelpMe
                 mycomm.Connection = myMaina.myOleConnection
                 mycomm.ExecuteScalar()
                 cMsgBoxOK("Ok", "Your Requst has been Sent and will be Assigned and Prioritised Shortly. You will receive an Email and System Message Confirming the Request with your Job No.", "Send Confirmed", False, False)
+            Else
+                rsQuery.Close()
+                Exit Sub
             End If
             ' rsQuery is reopened for the alert lookup, so it has to be closed here first.
             rsQuery.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Saving the Request.", "Error", False, False)
+            Exit Sub
         End Try
 
+        Dim myADO As New ADODB.Recordset
         Try
-            Dim myADO As New ADODB.Recordset, myTo As String, mySubject As String, myBody As String
+            Dim myTo As String, mySubject As String, myBody As String
             myTo = ""
             mySubject = "A New Job Request (No:" & zJobNo.ToString & ") has been logged for you"
             myBody = ""
@@ -322,6 +337,7 @@ Partial Public Class frmHelpMe
             End If
             myADO.Close()
         Catch ex As Exception
+            If myADO.State <> 0 Then myADO.Close()
             cMsgBoxOK("Ok", "There was an Error Sending the Email Confirmation.", "Error", False, False)
         End Try
 
@@ -361,7 +377,7 @@ Partial Public Class frmHelpMe
 
     ''' <summary>
     ''' Returns a new job number taken from an identity column. After an error it falls through and
-    ''' returns 0, which then becomes job number "0".
+    ''' returns 0, which SaveRequest treats as no job number.
     ''' </summary>
     Public Function GetNewITHelpSeed(ByRef myMain As frmBellerophon) As Long
         Try
