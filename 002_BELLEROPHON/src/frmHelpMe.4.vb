@@ -21,6 +21,7 @@ Partial Public Class frmHelpMe
                 ' The job number is taken before the insert, so a failed insert still uses up a
                 ' number.
                 Dim iJobNo As String = GetNewCustServSeed(myDad).ToString
+                If iJobNo = "0" Then Exit Sub
 
                 Dim myFields As String
 
@@ -106,7 +107,7 @@ Partial Public Class frmHelpMe
     Private Sub CalcDaysToComp()
         Dim myDate As Date
         ' The time of day is dropped, so the target date counts whole days from today.
-        Dim myNow As Date = Format(Now, "dd/MM/yyyy")
+        Dim myNow As Date = Today
         ' Adds two weekend days per five working days, using VB rounding: 7 days gives 7/5 = 1.4,
         ' rounded to 1, so 2 extra and 9 days are added; 12 days gives 2.4, rounded to 2, so 4
         ' extra and 16 days.
@@ -251,6 +252,7 @@ Partial Public Class frmHelpMe
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
 
     ''' <summary>
@@ -410,8 +412,8 @@ Partial Public Class frmHelpMe
             GetNewCustServSeed = myNewSysId
 
         Catch Excep As Exception
-            ' On failure the function returns the Long default of 0, and that becomes the job
-            ' number.
+            ' On failure the function returns the Long default of 0, and the caller then does not
+            ' save the request.
             cMsgBoxOK("Ok", "Error Generating New Job No.", "Error", False, False)
         End Try
     End Function
