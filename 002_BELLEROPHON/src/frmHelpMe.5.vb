@@ -182,6 +182,7 @@ Partial Public Class frmHelpMe
                 myRes.MoveNext()
             End While
         End If
+        myRes.Close()
 
     End Sub
 
@@ -265,6 +266,15 @@ Partial Public Class frmHelpMe
     ''' adds nothing.
     ''' </summary>
     Private Sub PopITTab()
+        While flowTypes.Controls.Count > 0
+            Dim oldPanel As Control = flowTypes.Controls(0)
+            Dim oldFont As Font = Nothing
+            For Each child As Control In oldPanel.Controls
+                If TypeOf child Is DevExpress.XtraEditors.LabelControl Then oldFont = child.Font
+            Next
+            oldPanel.Dispose()
+            If oldFont IsNot Nothing Then oldFont.Dispose()
+        End While
         flowTypes.Controls.Clear()
         txtNotes.Text = ""
         Dim myRes As New ADODB.Recordset
@@ -367,8 +377,8 @@ Partial Public Class frmHelpMe
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Loading the Type Lists.", "Error", False, False)
             End Try
-            myRes.Close()
         End If
+        myRes.Close()
     End Sub
 
     ''' <summary>
@@ -384,8 +394,8 @@ Partial Public Class frmHelpMe
                 myComboList.Properties.Items.Add(myRes.Fields("sDESC").Value)
                 myRes.MoveNext()
             Next
-            myRes.Close()
         End If
+        myRes.Close()
     End Sub
 
     ''' <summary>
@@ -404,8 +414,8 @@ Partial Public Class frmHelpMe
                 myCheck.Items.Add(Item)
                 myRes.MoveNext()
             Next
-            myRes.Close()
         End If
+        myRes.Close()
     End Sub
 
     ''' <summary>
