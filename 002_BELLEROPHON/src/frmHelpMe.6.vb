@@ -48,12 +48,12 @@ Partial Public Class frmHelpMe
 
                     ElseIf TypeOf (ooCtrl) Is XtraEditors.TextEdit Or TypeOf (ooCtrl) Is XtraEditors.ComboBoxEdit Then
                         If bIsMandatory Then
-                            cControl = ooCtrl
-                            If Trim(cControl.Text) = "" Then
+                            cControl = TryCast(ooCtrl, ComboBoxEdit)
+                            If Trim(ooCtrl.Text) = "" Then
                                 sCheck = "BLANK"
                                 ooCtrl.Focus()
                                 Exit For
-                            ElseIf cControl.Properties.Items.Contains(cControl.Text) = False Then
+                            ElseIf cControl IsNot Nothing AndAlso cControl.Properties.Items.Contains(cControl.Text) = False Then
                                 sCheck = "INVALID"
                                 cControl.Focus()
                                 cControl.SelectAll()
@@ -62,6 +62,7 @@ Partial Public Class frmHelpMe
                         End If
                     ElseIf TypeOf ooCtrl Is XtraEditors.CheckedListBoxControl Then
                         checkL = ooCtrl
+                        bIsListSeld = False
                         For iAloop = 0 To checkL.Items.Count - 1
                             If checkL.Items.Item(iAloop).CheckState = CheckState.Checked Then
                                 bIsListSeld = True
@@ -91,12 +92,13 @@ Partial Public Class frmHelpMe
         Dim myOleDbCommand As New OleDb.OleDbCommand, qString As String, NewSeed As Long, NewHelpDid As Long, iLoop As Integer, cExtra As String, newID As Long = 0
         NewSeed = GetNewSeed(myDad)
         NewHelpDid = GetNewCustServSeed()
+        If NewHelpDid = 0 Then Exit Sub
         Dim rs1 As ADODB.Recordset
         Dim sSQL As String = "SELECT SYSID,FORENAME,SURNAME FROM s3STAFF WHERE USERid=" & myDad.UserId.ToString
         rs1 = New ADODB.Recordset
         rs1.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
-        ' Job rows are written only when the user has a s3STAFF row; the email and alert steps
-        ' below run either way.
+        ' Job rows are written only when the user has a s3STAFF row; without one the email and
+        ' alert steps below are not run either.
         If rs1.RecordCount > 0 Then
             Dim isFirstW As Boolean = True, sWHERE As String = ""
             For iLoop = 0 To flowTypes.Controls.Count - 1
@@ -173,6 +175,7 @@ Partial Public Class frmHelpMe
             Catch ex As Exception
                 cMsgBoxOK("Ok", "There was an Error Inserting the Job Information.", "Error")
                 ' Leaving here skips the job row, the email and both alerts.
+                rs1.Close()
                 Exit Sub
             End Try
 
@@ -203,10 +206,9 @@ Partial Public Class frmHelpMe
             retText = "(" & Format(Now, "dd/MM/yyyy") & " at " & Format(Now, "HH:mm") & ")-" & UCase(GetUser()) & ": " & txtNotes.Text & vbNewLine
             qString = "INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS,iJOBNO,iREQUESTFROM,dDATE,dTIME,iJOBINFOID,iDEPTID,sLOGGEDBY,sNOTES,iSTATUS,dLASTDATE,DLASTTIME, sREQTYPE, dREMINDDATE, bREMIND, bREMINDERSENT ) "
             qString = qString & "VALUES (" & NewJobs.ToString & "," & NewHelpDid.ToString & ","
-            ' Dates are written as MM/dd/yyyy after parsing the labels with CDate, so the label
-            ' text must parse under the current culture. New jobs start with status '1' and no
-            ' reminder.
-            qString = qString & sID & ",'" & Format(CDate(lblITDate.Text), "MM/dd/yyyy") & "','" & Format(CDate(lblITTime.Text), "HH:mm:ss") & "'," & NewSeed.ToString & ",'" & myDeptID.ToString & "',?,?,'1','" & Format(Now, "MM/dd/yyyy") & "','" & Format(Now, "HH:mm:ss") & "', '" & sWho & "' , Null, 'False', null )"
+            ' Dates are written as MM/dd/yyyy after reading the day-first date label back with the
+            ' same pattern. New jobs start with status '1' and no reminder.
+            qString = qString & sID & ",'" & Format(DateTime.ParseExact(lblITDate.Text, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), "MM/dd/yyyy") & "','" & Format(CDate(lblITTime.Text), "HH:mm:ss") & "'," & NewSeed.ToString & ",'" & myDeptID.ToString & "',?,?,'1','" & Format(Now, "MM/dd/yyyy") & "','" & Format(Now, "HH:mm:ss") & "', '" & sWho & "' , Null, 'False', null )"
             Dim jobCommand As New OleDb.OleDbCommand(qString, myDad.myOleConnection)
             ' These must be added in the order of the two "?" markers: sLOGGEDBY first, then
             ' sNOTES.
@@ -215,10 +217,14 @@ Partial Public Class frmHelpMe
             jobCommand.ExecuteNonQuery()
 
 
+        Else
+            rs1.Close()
+            Exit Sub
         End If
+        rs1.Close()
 
+        Dim rs2 As New ADODB.Recordset
         Try
-            Dim rs2 As New ADODB.Recordset
             Dim MsgTitle As String = "", MsgText As String = ""
             MsgTitle = "A New Job Request (No:" & NewHelpDid.ToString & ") has been logged for you"
             Dim sEmail As String = ""
@@ -320,6 +326,7 @@ Partial Public Class frmHelpMe
             End If
             rs2.Close()
         Catch ex As Exception
+            If rs2.State = ADODB.ObjectStateEnum.adStateOpen Then rs2.Close()
             cMsgBoxOK("Ok", "There was an Error Sending the Email Confirmation.", "Error")
         End Try
         Dim rs3 As New ADODB.Recordset
