@@ -232,6 +232,7 @@ Partial Public Class frmHelpdesk
                 ' The number is drawn only after Yes, which is why the confirmation shows it as
                 ' not yet assigned. Answering No uses up no number.
                 myJobNo = GetNewITHelpSeed(myDad).ToString                      'Get new job no
+                If myJobNo = "0" Then Exit Sub                                  'No job no was generated, so nothing is saved
                 Dim myNotesSingleQuotes As String                               'Variable to hold notes with extra quotes inserted if necessary
                 myNotesSingleQuotes = ""
                 ' Each single quote in the notes is doubled so it stays inside the SQL string
