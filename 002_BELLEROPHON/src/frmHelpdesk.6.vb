@@ -50,6 +50,8 @@ Partial Public Class frmHelpdesk
             CnGBR.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error Populating Job Type.", "Error", False, False)
+        Finally
+            If CnGBR IsNot Nothing AndAlso CnGBR.State = ADODB.ObjectStateEnum.adStateOpen Then CnGBR.Close()
         End Try
 
 
@@ -82,7 +84,7 @@ Partial Public Class frmHelpdesk
             Else
                 myCboxPriority.Text = ""
                 myLabel.Text = ""
-                [ctype] = myCboxJobType.SelectedIndex + 1
+                [ctype] = arrJOBTYPE(myCboxJobType.SelectedIndex).hTYPE
             End If
             strSQL = "SELECT SYSID,hPRIORITY,hDAYS FROM s3ITHELPDESKPRIORITY WHERE hTYPE=" & [ctype].ToString
             CnGBR.Open(strSQL, myDad.myConnection, _
@@ -127,10 +129,10 @@ Partial Public Class frmHelpdesk
                 mythedate = lblaDate.Text
                 myDateChanged = True
             Else
-                mythedate = Format(Now, "dd/MM/yyyy")
+                mythedate = Today
                 myDateChanged = False
             End If
-            weeksndays = CInt(MyCboxDays.Text) / 5
+            weeksndays = CInt(MyCboxDays.Text) \ 5
             weeksndays = weeksndays * 2
             myDate = mythedate.AddDays(CInt(MyCboxDays.Text) + weeksndays)
             If myDate.DayOfWeek = DayOfWeek.Saturday Then myDate = myDate.AddDays(2)
@@ -233,6 +235,7 @@ Partial Public Class frmHelpdesk
                 ADODB.LockTypeEnum.adLockOptimistic)
                 If CnGBSQ.RecordCount < 1 Then
                     cMsgBoxOK("Ok", "Job No " & txtPickJob.Text & " was not Found.", "Report Error", False, False)
+                    CnGBSQ.Close()
                     Exit Sub
                 Else
                     objRpt = GetReport("ITHELPDESKJOBCARD", myDad)
@@ -318,7 +321,7 @@ Partial Public Class frmHelpdesk
                 Do While Not CnGBR.EOF
                     myDiffDays = 0
                     dDate = Format(CnGBR.Fields("ESTJOBTIME").Value, "dd/MM/yyyy")
-                    myLaterDate = Format(CnGBR.Fields("hLASTDATE").Value, "dd/MM/yyyy")
+                    If IsDBNull(CnGBR.Fields("hLASTDATE").Value) Then myLaterDate = dDate Else myLaterDate = Format(CnGBR.Fields("hLASTDATE").Value, "dd/MM/yyyy")
                     myDiff = DateDiff(DateInterval.Day, dDate, myLaterDate)
                     If CnGBR.Fields("hSTATUS").Value = "COMPLETED" Then
                         If myDiff = 0 Then bVal = 4 'gold
@@ -342,9 +345,9 @@ Partial Public Class frmHelpdesk
                     If bVal = 4 Then arrLVItem.ForeColor = Color.Gold
                     arrLVItem.SubItems.Add(Format(myDiffDays, "000"))
                     arrLVItem.SubItems.Add(UCase(CnGBR.Fields("gtFORENAME").Value) + " " + UCase(CnGBR.Fields("gtSURNAME").Value))
-                    arrLVItem.SubItems.Add(UCase(CnGBR.Fields("rfFORENAME").Value) + " " + UCase(CnGBR.Fields("rfSURNAME").Value))
+                    arrLVItem.SubItems.Add(UCase(FixNull(CnGBR.Fields("rfFORENAME").Value)) + " " + UCase(FixNull(CnGBR.Fields("rfSURNAME").Value)))
                     arrLVItem.SubItems.Add(CnGBR.Fields("PRIORITY").Value)
-                    arrLVItem.SubItems.Add(CnGBR.Fields("hSYSTEM").Value)
+                    arrLVItem.SubItems.Add(FixNull(CnGBR.Fields("hSYSTEM").Value))
                     arrLVItem.SubItems.Add(CnGBR.Fields("hNOTES").Value)
                     lviewData.Items.AddRange(New ListViewItem() {arrLVItem})
                     CnGBR.MoveNext()
@@ -354,6 +357,8 @@ Partial Public Class frmHelpdesk
             lblRecCount.Text = CnGBR.RecordCount.ToString & " Job(s) Found"
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error Populating List View.", "Error", False, False)
+        Finally
+            If CnGBR IsNot Nothing AndAlso CnGBR.State = ADODB.ObjectStateEnum.adStateOpen Then CnGBR.Close()
         End Try
 	End Sub
 
