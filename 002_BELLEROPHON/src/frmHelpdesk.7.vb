@@ -213,6 +213,7 @@ Partial Public Class frmHelpdesk
 
 
         rsCode.Open(SQLString, myDad.myConnection, 1, -1)
+        Try
         lblViewAmend.Text = "Amend Job No: " & lviewData.SelectedItems(0).SubItems(0).Text
         lblaJobNo.Text = lviewData.SelectedItems(0).SubItems(0).Text
         lblaTime.Text = Format(rsCode.Fields("hTIME").Value, "HH:mm")
@@ -247,6 +248,9 @@ Partial Public Class frmHelpdesk
         lblaLastTime.Text = Format(rsCode.Fields("hLASTTIME").Value, "HH:mm")
         chkbCharge.Checked = rsCode.Fields("CHARGEABLE").Value
         txtTimeSpent.Text = rsCode.Fields("TIMESPENT").Value
+        Finally
+            rsCode.Close()
+        End Try
         PopulateAmendTasksLIST()
 
         ' Completed jobs are read-only here: Update is disabled.
@@ -322,6 +326,7 @@ Partial Public Class frmHelpdesk
 
             End If
             rsTasks.Close()
+            rsJobTasks.Close()
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Populating Amended Tasks.", "Error", False, False)
