@@ -223,7 +223,9 @@ Sub1:
 
         'amend TASKS list field...store existing and new text
         If myTasksUpdated = True Then
+            myTasksSaveFailed = False
             SaveAmendedTasks()
+            If myTasksSaveFailed Then Exit Sub
         End If
 
         'amend STATUS field...store new text
@@ -379,6 +381,8 @@ Sub1:
         PopAffectedSystem(cboxfAffectedSystem)
     End Sub
 
+    Private myTasksSaveFailed As Boolean
+
     Private Sub SaveAmendedTasks()
         Dim myCtr As Integer
 
@@ -418,6 +422,7 @@ Sub1:
             Next
 
         Catch HDExcepem As Exception
+            myTasksSaveFailed = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving Amended Tasks.", "Error")
         End Try
 
