@@ -294,7 +294,7 @@ Partial Public Class frmHelpdesk
                 For I = 0 To lviewData.Items.Count - 1
 
                     K = K + 1
-                    If K = 65 Then
+                    If K = 65 And I < lviewData.Items.Count - 1 Then
                         K = 0
                         mNoOfPages = mNoOfPages + 1
                     End If
@@ -337,6 +337,8 @@ Partial Public Class frmHelpdesk
         Dim myBrush As Brush
         Dim myE As Exception
         Dim myImage As Integer
+        Dim myFont As Font = Nothing
+        Dim myHeadFont As Font = Nothing
 
         Try
 
@@ -345,29 +347,31 @@ Partial Public Class frmHelpdesk
 
             myPrintRowCount = 0
             myBrush = Brushes.Black
+            myFont = New Font("Tahoma", 10, FontStyle.Regular)
+            myHeadFont = New Font("Tahoma", 10, FontStyle.Underline)
 
-            e.Graphics.DrawString(lblRecCount.Text & " - List Printed on the " & Format(Now, "dd/MM/yyyy") & " at " & Format(Now, "HH:mm") & " - Page No. " & mPageNo & " of " & mNoOfPages, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString(lblRecCount.Text & " - List Printed on the " & Format(Now, "dd/MM/yyyy") & " at " & Format(Now, "HH:mm") & " - Page No. " & mPageNo & " of " & mNoOfPages, myFont, myBrush, myXPos, myYPos)
 
             myYPos = myYPos + 30
             myXPos = myXPos + 15
 
-            e.Graphics.DrawString("Job No", New Font("Tahoma", 10, FontStyle.Underline), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString("Job No", myHeadFont, myBrush, myXPos, myYPos)
 
             myXPos = myXPos + 75
 
-            e.Graphics.DrawString("Days Left", New Font("Tahoma", 10, FontStyle.Underline), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString("Days Left", myHeadFont, myBrush, myXPos, myYPos)
 
             myXPos = myXPos + 75
 
-            e.Graphics.DrawString("Request From", New Font("Tahoma", 10, FontStyle.Underline), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString("Request From", myHeadFont, myBrush, myXPos, myYPos)
 
             myXPos = myXPos + 200
 
-            e.Graphics.DrawString("Given To", New Font("Tahoma", 10, FontStyle.Underline), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString("Given To", myHeadFont, myBrush, myXPos, myYPos)
 
             myXPos = myXPos + 150
 
-            e.Graphics.DrawString("Status", New Font("Tahoma", 10, FontStyle.Underline), myBrush, myXPos, myYPos)
+            e.Graphics.DrawString("Status", myHeadFont, myBrush, myXPos, myYPos)
 
             myYPos = myYPos + 15
             myXPos = 50
@@ -400,19 +404,17 @@ Partial Public Class frmHelpdesk
                 If lviewData.Items(I).SubItems(12).Text <> "COMPLETED" Then
                     ' For open jobs, column 1 holds days left. The text is converted to a number
                     ' for these comparisons. Text that is not numeric raises an error, which is
-                    ' caught below and ends the page. 0 is red, 1 to 4 is orange and 5 or more is
-                    ' green.
+                    ' caught below and ends the page. 0 or less is red, 1 to 4 is orange and 5 or
+                    ' more is green.
                     If lviewData.Items(I).SubItems(1).Text > 0 And lviewData.Items(I).SubItems(1).Text <= 4 Then
                         myBrush = Brushes.Orange
                         myImage = 1
                     End If
-                    If lviewData.Items(I).SubItems(1).Text = 0 Then
+                    If lviewData.Items(I).SubItems(1).Text <= 0 Then
                         myBrush = Brushes.Red
                         myImage = 2
                     End If
-                    ' A value below 0 matches none of these tests, so the row keeps the colour and
-                    ' icon of the row before it, or black and image 0 on the first row of the
-                    ' page.
+                    ' A value below 0 is overdue and takes the same red colour and icon as 0.
                     If lviewData.Items(I).SubItems(1).Text >= 5 Then
                         myBrush = Brushes.Green
                         myImage = 0
@@ -423,23 +425,23 @@ Partial Public Class frmHelpdesk
 
                 myXPos = myXPos + 15
 
-                e.Graphics.DrawString(lviewData.Items(I).SubItems(0).Text, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+                e.Graphics.DrawString(lviewData.Items(I).SubItems(0).Text, myFont, myBrush, myXPos, myYPos)
 
                 myXPos = myXPos + 75
 
-                e.Graphics.DrawString(lviewData.Items(I).SubItems(1).Text, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+                e.Graphics.DrawString(lviewData.Items(I).SubItems(1).Text, myFont, myBrush, myXPos, myYPos)
 
                 myXPos = myXPos + 75
 
-                e.Graphics.DrawString(lviewData.Items(I).SubItems(2).Text, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+                e.Graphics.DrawString(lviewData.Items(I).SubItems(2).Text, myFont, myBrush, myXPos, myYPos)
 
                 myXPos = myXPos + 200
 
-                e.Graphics.DrawString(lviewData.Items(I).SubItems(3).Text, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+                e.Graphics.DrawString(lviewData.Items(I).SubItems(3).Text, myFont, myBrush, myXPos, myYPos)
 
                 myXPos = myXPos + 150
 
-                e.Graphics.DrawString(lviewData.Items(I).SubItems(4).Text, New Font("Tahoma", 10, FontStyle.Regular), myBrush, myXPos, myYPos)
+                e.Graphics.DrawString(lviewData.Items(I).SubItems(4).Text, myFont, myBrush, myXPos, myYPos)
 
                 myYPos = myYPos + 15
                 myXPos = 50
@@ -449,7 +451,7 @@ Partial Public Class frmHelpdesk
 
                 ' The 65-row limit must match the page count worked out in btnPrintList_Click, or
                 ' the "Page X of Y" header will disagree with the pages printed.
-                If myPrintRowCount = 65 Then
+                If myPrintRowCount = 65 And I < lviewData.Items.Count - 1 Then
                     mMorePages = True
                     K = I + 1
                     mPageNo = mPageNo + 1
@@ -468,6 +470,10 @@ Partial Public Class frmHelpdesk
 
         Catch myE
             cMsgBoxOK("Ok", "Error Printing List.", "Error", False, False)
+
+        Finally
+            If Not myFont Is Nothing Then myFont.Dispose()
+            If Not myHeadFont Is Nothing Then myHeadFont.Dispose()
 
         End Try
 
@@ -751,7 +757,7 @@ Partial Public Class frmHelpdesk
 
                 For I = 0 To lviewData.Columns.Count - 1
                     If I <> 6 Then
-                        myTitleLine = myTitleLine & Trim(lviewData.Items.Item(J).SubItems(I).Text) & ","
+                        myTitleLine = myTitleLine & RtfEscape(Trim(lviewData.Items.Item(J).SubItems(I).Text)) & ","
                     End If
                 Next
 
@@ -769,7 +775,7 @@ Partial Public Class frmHelpdesk
                     End If
                 Next
 
-                myStrLen = myStrLen & myP2 & myP2
+                myStrLen = RtfEscape(myStrLen) & myP2 & myP2
                 myDocContents = myDocContents & myStrLen
             Next
 
@@ -784,6 +790,10 @@ Partial Public Class frmHelpdesk
         End If
 
     End Sub
+
+    Private Function RtfEscape(ByVal myText As String) As String
+        Return myText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
 
     Private Sub btnPriority_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPriority.Click
         Dim myfrmUrgent As frmUrgent
@@ -830,10 +840,13 @@ Partial Public Class frmHelpdesk
 
             If myRS.RecordCount < 1 Then
                 s3GBCode.cMsgBoxOK("Ok", "Job No " & txtFindJobNo.Text & " was not Found.", "Find Job No Error", False, False)
+                myRS.Close()
                 Exit Sub
 
             End If
 
+
+            myRS.Close()
 
             myFilterString = ""
             myFilterString = myFilterString & "WHERE HD.SYSID = '" & Replace(txtFindJobNo.Text, "'", "''") & "'"
