@@ -51,7 +51,7 @@ Partial Public Class frmIntakeAnalysisAdmin
         End If
         rs.Close()
         GridControl3.DataSource = dt
-        TextEdit1.Text = TextEdit1.Text & Environment.NewLine & "Last year totals and difference fields will always follow current totals"
+        If Not TextEdit1.Text.Contains("Last year totals and difference fields will always follow current totals") Then TextEdit1.Text = TextEdit1.Text & Environment.NewLine & "Last year totals and difference fields will always follow current totals"
         lbDivisionOrder.Items.Clear()
         ' The display order covers every grouped division and does not depend on the division
         ' chosen in cbDivision.
@@ -149,7 +149,7 @@ Partial Public Class frmIntakeAnalysisAdmin
     Public Function nameCheck(ByVal name As String) As Integer
         Dim cmd As New OleDbCommand
         cmd.Connection = myDad.myOleConnection
-        cmd.CommandText = "Select count(colTitle) from agINTAKEANALYSIS2 where colTitle = ? and iDivisionID like '%" & GetID("sysID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(cbDivision.Text, "'", "''") & "'", myDad) & "%'"
+        cmd.CommandText = "Select count(colTitle) from agINTAKEANALYSIS2 where colTitle = ? and ',' + iDivisionID + ',' like '%," & GetID("sysID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(cbDivision.Text, "'", "''") & "'", myDad) & ",%'"
         ' The title goes in as a parameter, and a null name is sent as an empty string.
         cmd.Parameters.AddWithValue("@colTitle", If(name, ""))
         Return cmd.ExecuteScalar

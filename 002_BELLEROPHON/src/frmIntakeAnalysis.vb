@@ -774,9 +774,9 @@ Public Class frmIntakeAnalysis
                     'If the division has no outlet assigned then don't display
                     Dim cmd As New OleDb.OleDbCommand
                     cmd.Connection = myDad.myOleConnection
-                    ' This is a substring match on the id text, so division 1 also matches rows
-                    ' whose IDIVISIONID contains 10 or 21.
-                    cmd.CommandText = "SELECT COUNT(IDIVISIONID) FROM AGINTAKEANALYSIS2 WHERE IDIVISIONID LIKE '%" & Replace(rsTemp.Fields("IDIVISIONID").Value & "", "'", "''") & "%'"
+                    ' IDIVISIONID can list several divisions, so the id is matched as one item of
+                    ' that list.
+                    cmd.CommandText = "SELECT COUNT(IDIVISIONID) FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & Replace(rsTemp.Fields("IDIVISIONID").Value & "", "'", "''") & ",%'"
                     If FixNullInt(cmd.ExecuteScalar) > 0 Then
 
                         Dim myAnalCont As New ucAnalCont

@@ -231,7 +231,7 @@ Partial Public Class frmIntakeAnalysisAdmin
 
             ' iDivisionID can list several divisions, so it is matched with LIKE instead of
             ' equality.
-            tSelectSQL = "Select * from agINTAKEANALYSIS2 WHERE IDIVISIONID like '%" & divID & "%' ORDER BY FIELDORDER"
+            tSelectSQL = "Select * from agINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' like '%," & divID & ",%' ORDER BY FIELDORDER"
 
 
             tTable = New DataTable("Fields")

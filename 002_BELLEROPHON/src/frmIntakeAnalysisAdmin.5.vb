@@ -59,13 +59,13 @@ Partial Public Class frmIntakeAnalysisAdmin
                             cMsgBoxOK("OK", "Error UPDATING SQL table for Division " & cbDivision.Text, "Error", True, True)
                         End Try
                     Else
-                        myCommand.CommandText = "SELECT COUNT(ASSOCIATE) FROM AGINTAKESQL WHERE ASSOCIATE = '" & mySQLField & "' AND DIVISION like '%" & rs.Fields("IDIVISIONID").Value & "%'"
+                        myCommand.CommandText = "SELECT COUNT(ASSOCIATE) FROM AGINTAKESQL WHERE ASSOCIATE = '" & mySQLField & "' AND ',' + DIVISION + ',' like '%," & rs.Fields("IDIVISIONID").Value & ",%'"
                         myCustomerCount = myCommand.ExecuteScalar
                         myCustomerID = FixNull(rs.Fields("IDIVISIONID").Value)
 
                         If myCustomerCount > 0 Then
                             'multiple customers...guess I have to delete from sql
-                            myCommand.CommandText = "DELETE FROM AGINTAKESQL WHERE DIVISION like '%" & rs.Fields("IDIVISIONID").Value & "%'"
+                            myCommand.CommandText = "DELETE FROM AGINTAKESQL WHERE ',' + DIVISION + ',' like '%," & rs.Fields("IDIVISIONID").Value & ",%'"
                             Try
                                 myCommand.ExecuteScalar()
                             Catch ex As Exception

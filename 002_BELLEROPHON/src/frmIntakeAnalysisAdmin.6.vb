@@ -293,7 +293,7 @@ Partial Public Class frmIntakeAnalysisAdmin
             Else
                 LabelControl5.Text = "Total Field"
 
-                rs0.Open("SELECT colTitle as sName FROM agIntakeAnalysis2 WHERE COLTYPE = '" & Replace(txtColType.Text, "'", "''") & "' and IDIVISIONID LIKE '%" & divID & "%' ORDER BY sName")
+                rs0.Open("SELECT colTitle as sName FROM agIntakeAnalysis2 WHERE COLTYPE = '" & Replace(txtColType.Text, "'", "''") & "' and ',' + IDIVISIONID + ',' LIKE '%," & divID & ",%' ORDER BY sName")
                 chEditLvl1.Enabled = True
                 chEditLvl2.Enabled = True
                 chEditLvl3.Enabled = True

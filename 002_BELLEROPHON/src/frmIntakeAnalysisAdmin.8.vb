@@ -23,7 +23,7 @@ Partial Public Class frmIntakeAnalysisAdmin
             ' Each IDIVISIONID holds a comma-separated list of division IDs sharing one set of
             ' rows, e.g. "5,9". GROUP BY returns each distinct list once, and each ID in it is
             ' listed by division name.
-            rsde.Open("SELECT IDIVISIONID FROM AGINTAKEANALYSIS2 WHERE IDIVISIONID NOT LIKE '%" & DivID & "%' GROUP BY IDIVISIONID", , , , -1)
+            rsde.Open("SELECT IDIVISIONID FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' NOT LIKE '%," & DivID & ",%' GROUP BY IDIVISIONID", , , , -1)
             If rsde.EOF = False Then
                 rsde.MoveFirst()
                 Do While Not rsde.EOF
@@ -49,7 +49,7 @@ Partial Public Class frmIntakeAnalysisAdmin
         Dim s As String
         s = ""
         oleC.Connection = myDad.myOleConnection
-        oleC.CommandText = "SELECT COUNT(COLTITLE) FROM AGINTAKEANALYSIS2 WHERE iDIVISIONID LIKE '%" & DivID & "%'"
+        oleC.CommandText = "SELECT COUNT(COLTITLE) FROM AGINTAKEANALYSIS2 WHERE ',' + iDIVISIONID + ',' LIKE '%," & DivID & ",%'"
         ' Confirmation is asked only when the target already has rows; otherwise the copy goes
         ' ahead.
         If FixNullInt(oleC.ExecuteScalar) > 0 Then
@@ -66,17 +66,17 @@ Partial Public Class frmIntakeAnalysisAdmin
             Dim sqlStr As String
             Dim DID As New Integer
             DID = GetID("sysID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(CStr(lbCustTypes.SelectedValue), "'", "''") & "'", myDad)
-            oleC.CommandText = "SELECT IDIVISIONID FROM AGINTAKEANALYSIS2 WHERE IDIVISIONID LIKE '%" & DID & "%'"
+            oleC.CommandText = "SELECT IDIVISIONID FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & DID & ",%'"
             ' ExecuteScalar gives the first column of the first row, so rslt is the source's
             ' division list, e.g. "5" or "5,9".
             Dim rslt As String = oleC.ExecuteScalar
             ' If the target ID is already in the source's list, nothing is changed.
-            If CBool(rslt.Contains(DivID)) = True Then
+            If CBool(("," & rslt & ",").Contains("," & DivID & ",")) = True Then
                 cMsgBoxOK("OK", "The Division " & cbDivision.Text & " is already sharing the invoice fields of " & lbCustTypes.SelectedValue & ".", "Error", True, True)
             Else
                 'delete previous settings, and reassign all with lists
                 Dim Ct As Integer = 0
-                rsde.Open("SELECT * FROM AGINTAKEANALYSIS2 WHERE IDIVISIONID LIKE '%" & DivID & "%'", , , , -1)
+                rsde.Open("SELECT * FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & DivID & ",%'", , , , -1)
                 If rsde.EOF = False Then
                     rsde.MoveFirst()
                     Dim tmp As String
@@ -141,7 +141,7 @@ Partial Public Class frmIntakeAnalysisAdmin
             Dim oleC As New System.Data.OleDb.OleDbCommand
             oleC.Connection = myDad.myOleConnection
             Dim str As String
-            str = "SELECT * FROM AGINTAKEANALYSIS2 WHERE IDIVISIONID LIKE '%" & DivID & "%'"
+            str = "SELECT * FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & DivID & ",%'"
             Dim tmpStr As String = ""
             rsDivision.Open(str, , , , -1)
             If rsDivision.EOF = False Then
