@@ -48,8 +48,8 @@ Friend Class frmITMaint
 		Dim myRecCount As Long
 		Dim i As Integer
 		
+		Dim myRec As New ADODB.Recordset
 		Try
-			Dim myRec As New ADODB.Recordset
 			
             mySQL = "SELECT SYSID,hSYSTEMTYPE FROM s3ITHELPDESKSYSTEMTYPE ORDER BY hSYSTEMTYPE"
 			' A keyset cursor is needed so RecordCount returns the real row count. A forward-only
@@ -69,6 +69,7 @@ Friend Class frmITMaint
 			myRec.Close()
 			
 		Catch excep As Exception
+			If myRec.State <> ADODB.ObjectStateEnum.adStateClosed Then myRec.Close()
             cMsgBox("Ok", "Cancel", excep.ToString, "Error", False, False)
 		End Try
 	End Sub
@@ -78,8 +79,8 @@ Friend Class frmITMaint
 		Dim myRecCount As Long
 		Dim i As Integer
 		
+		Dim myRec As New ADODB.Recordset
 		Try
-			Dim myRec As New ADODB.Recordset
 			
             mySQL = "SELECT SYSID,hSYSTEM FROM s3ITHELPDESKSYSTEM ORDER BY hSYSTEM"
 			myRec.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
@@ -96,6 +97,7 @@ Friend Class frmITMaint
 			myRec.Close()
 			
 		Catch excep As Exception
+			If myRec.State <> ADODB.ObjectStateEnum.adStateClosed Then myRec.Close()
             cMsgBox("Ok", "Cancel", excep.ToString, "Error", False, False)
 		End Try
 	End Sub
@@ -105,8 +107,8 @@ Friend Class frmITMaint
 		Dim myRecCount As Long
 		Dim i As Integer
 		
+		Dim myRec As New ADODB.Recordset
 		Try
-			Dim myRec As New ADODB.Recordset
 			
             ' There is no ORDER BY, so tasks appear in whatever order the database returns them.
             mySQL = "SELECT SYSID,hTASKS FROM s3ITHELPDESKTASKS"
@@ -124,6 +126,7 @@ Friend Class frmITMaint
 			myRec.Close()
 			
 		Catch excep As Exception
+			If myRec.State <> ADODB.ObjectStateEnum.adStateClosed Then myRec.Close()
             cMsgBox("Ok", "Cancel", excep.ToString, "Error", False, False)
 		End Try
 	End Sub
