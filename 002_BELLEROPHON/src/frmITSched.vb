@@ -231,7 +231,7 @@ Public Class frmITSched
                         ' Taking the Date part drops the time, so DateDiff counts whole calendar
                         ' days.
                         dbJob = CDate(rs.Fields("hESTJOBTIME").Value).Date
-                        dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
+                        If IsDBNull(rs.Fields("hLASTDATE").Value) Then dLastUpdate = dbJob Else dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
                         iDiff = DateDiff(DateInterval.Day, dbJob, dLastUpdate)
                         ' Positive means the estimated date is past. From 0 to -3 it falls today
                         ' or within three days. -4 or less means it is further ahead.
@@ -254,7 +254,7 @@ Public Class frmITSched
                     Else
                         iDiffToday = 0
                         dbJob = CDate(rs.Fields("hESTJOBTIME").Value).Date
-                        dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
+                        If IsDBNull(rs.Fields("hLASTDATE").Value) Then dLastUpdate = dbJob Else dLastUpdate = CDate(rs.Fields("hLASTDATE").Value).Date
                         ' Days from the estimated date to the last update. Positive means the job
                         ' was last updated after its estimated date, zero the same day, negative
                         ' before it.
@@ -464,7 +464,7 @@ Public Class frmITSched
                     ' Str puts a leading space before non-negative numbers, so the Job No text
                     ' carries one. JumpToJob passes that text on as JumpJobNo.
                     Dim lItem As New ListViewItem(Str(rs.Fields("SYSID").Value), 0)
-                    lItem.SubItems.Add(UCase(rs.Fields("rfFORENAME").Value) + " " + UCase(rs.Fields("rfSURNAME").Value))
+                    lItem.SubItems.Add(UCase(FixNull(rs.Fields("rfFORENAME").Value)) + " " + UCase(FixNull(rs.Fields("rfSURNAME").Value)))
                     lItem.SubItems.Add(FixNull(rs.Fields("hSYSTEM").Value))
                     lItem.SubItems.Add(FixNull(rs.Fields("hPRIORITY").Value))
                     lviewJobs.Items.AddRange(New ListViewItem() {lItem})
