@@ -375,6 +375,24 @@ Public Class AnalysisHrItJobs
         Assert.Equal({"PC", "ACCOUNTS", "FAULT", "HIGH", "OPEN", "Will not boot", ian.ToString(), "REBOOT"}, Enumerable.Range(0, 8).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
+    ' HelpDesk's Export writes the listed jobs to a rich-text file, the notes as they were typed.
+    <Fact>
+    Public Sub ITHelpDeskExportsAJobsNotes()
+        AddDepartment(920001, "I.T.")
+        EnterStaff("Ian", "Tech", "I.T.", False)
+        Dim jobNo = LogJob("IAN TECH", "HIGH", "IAN TECH", Today, "C:\temp {old} files")(1).Split(" "c)(2)
+        Dim f = Session.Find(Of frmHelpdesk)(OpenFresh("I.T.", "HelpDesk", "I.T. HelpDesk"))
+        f.txtFindJobNo.Text = jobNo
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnFindJobNo)))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Jobs " & Guid.NewGuid().ToString("N") & ".rtf")
+        Assert.Equal({"The List was Exported Successfully."}, s.WithFile("Export File To", file, Sub() Session.Click(f.btnExportList)))
+        Using r As New RichTextBox
+            r.LoadFile(file)
+            IO.File.Delete(file)
+            Assert.Contains("C:\temp {old} files", r.Text)
+        End Using
+    End Sub
+
     ' HelpDesk's "..." beside the priority rates a job: the five answers give its importance,
     ' urgency and rating, and the word for it.
     <Fact>
@@ -741,6 +759,32 @@ Public Class HrJobs
         Assert.Equal(pages, staff.tabStaff.TabPages.Count)
     End Sub
 
+    ' Edit Absence on the staff calendar moves an absence to other days of its month: it is kept on
+    ' its new days only.
+    <Fact>
+    Public Sub EditAbsenceMovesAnAbsence()
+        Dim id = NewStaff("Ed", "Moved").myStaffID
+        Dim month = New Date(Today.Year, Today.Month, 1).AddMonths(-2)
+        ' (the 3rd to the 5th, as Add Absence writes an absence)
+        s.Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sNOTES, sAUTHORISEDBY, bDOCTORSNOTE, bPAYED, bHALFDAY, bHALFDAYSTART, bHALFDAYFINISH) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+              936001, id, month.AddDays(2).ToString("MM/dd/yyyy 09:00:00"), month.AddDays(4).ToString("MM/dd/yyyy 17:00:00"), "Holiday", "", "System Administrator", "False", "True", "False", "False", "False")
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Ed Moved")
+        Dim v = cal.gridviewCalendar
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(r) CDate(v.GetRowCellValue(r, "Date")).ToString("MM/yyyy") = month.ToString("MM/yyyy"))
+        v.FocusedColumn = v.Columns("4")
+        s.WithDialog(Of frmHRAbsence)(Sub() cal.EditAbsenceToolStripMenuItem.PerformClick(),
+                                      Sub(d)
+                                          d.dateStart.DateTime = month.AddDays(9)
+                                          d.dateFinish.DateTime = month.AddDays(11)
+                                          d.comboType.SelectedItem = "Holiday"
+                                          d.bttnEditSave.PerformClick()
+                                      End Sub)
+        Assert.Equal({month.AddDays(9).ToString("MM/dd/yyyy") & "|" & month.AddDays(11).ToString("MM/dd/yyyy")},
+                     Rows("SELECT CONVERT(varchar(10), dSTART, 101), CONVERT(varchar(10), dEND, 101) FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ?", id))
+    End Sub
+
     ' HR's Staff, once its calendar has loaded, leaves no window of its own on screen (the staff
     ' roles form the calendar makes in the background stays unseen).
     <Fact>
@@ -773,18 +817,22 @@ Public Class HrJobs
     End Sub
 
     ' A training course as HR's maintenance screen makes one (once a session): New Course, the name,
-    ' description and length, a level added with its box's button, Save.
-    Private Sub EnterCourse(ByVal name As String)
+    ' description and length, a department if given, a level added with its box's button, Save.
+    Private Sub EnterCourse(ByVal name As String, Optional ByVal dept As String = Nothing)
         If Not s.Sql("SELECT SYSHRTRAININGCOURSES FROM agHRTRAININGCOURSES WHERE sCOURSENAME = ?", name).EOF Then Return
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
         Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        ' (its courses page, which a job before may have left for another)
+        s.Boxes.Run(Sub() m.tabMaint.SelectedTabPage = m.XtraTabPage1)
+        m.XtraTabControl3.SelectedTabPage = m.tabpageCourses
         Assert.Empty(s.Saying(Sub() m.bttnNew.PerformClick()))
         m.txtName.Text = name
         m.memoDesc.Text = "Basic " & name.ToLower()
         m.txtDays.Text = "1"
         m.txtHours.Text = "0"
         m.txtMins.Text = "0"
+        If dept IsNot Nothing Then Assert.Empty(s.Saying(Sub() m.comboDepts.EditValue = dept))
         m.txtLvlAdd.Text = "Beginner"
         Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
         Assert.Empty(s.Saying(Sub() press.Invoke(m.txtLvlAdd, {m.txtLvlAdd.Properties.Buttons(0)})))
@@ -821,6 +869,184 @@ Public Class HrJobs
                      Rows("SELECT sSTAFFID, CONVERT(varchar(10), dSTART, 101) + ' ' + CONVERT(varchar(5), dSTART, 108), CONVERT(varchar(10), dEND, 101) + ' ' + CONVERT(varchar(5), dEND, 108), sTYPE, sNOTES, sAUTHORISEDBY, bPAYED FROM agHRSTAFFATTENDANCE WHERE sNAME = ?", "Boxing Day"))
     End Sub
 
+    ' The scheduled courses list with none scheduled yet; a course scheduled from the course list
+    ' has no dates, and in Edit an End entered while its Start is still empty is kept, with no
+    ' message.
+    <Fact>
+    Public Sub ScheduledCourseTakesAnEndWithNoStartYet()
+        EnterCourse("First Aid")
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnSched.PerformClick())
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        Dim v = sched.gridviewSchedCourses
+        Assert.Empty(s.Saying(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageTraining))
+        Assert.Empty(s.Saying(Sub() sched.tabSchedTraining.SelectedTabPage = sched.tabpageCourses))
+        Assert.Equal("View Current Courses", sched.bttnCourseView.Text)
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseView.PerformClick()))
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseView.PerformClick()))
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(r) CStr(v.GetRowCellValue(r, "Course Name")) = "First Aid")
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseEdit.PerformClick()))
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseEdit.PerformClick()))
+        Dim ends = New Date(Today.Year, 12, 27, 17, 0, 0)
+        Assert.Empty(s.Saying(Sub() v.SetRowCellValue(v.FocusedRowHandle, "End", ends)))
+        Assert.Equal(ends, CDate(v.GetRowCellValue(v.FocusedRowHandle, "End")))
+        Assert.True(IsDBNull(v.GetRowCellValue(v.FocusedRowHandle, "Start")))
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseCancel.PerformClick()))
+        Assert.Empty(s.Saying(Sub() sched.bttnCourseView.PerformClick()))
+    End Sub
+
+    ' A special date over several days, its end earlier in the day than its start, is saved; Edit
+    ' and Update write its new description, and Delete takes it off the list.
+    <Fact>
+    Public Sub SpecialDateOverDaysIsSavedUpdatedAndDeleted()
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnSched.PerformClick())
+        Dim sched = Session.Find(Of frmHRSched)(hr)
+        Dim names = Function() Enumerable.Range(0, sched.gridviewDates.RowCount).Select(Function(r) CStr(sched.gridviewDates.GetRowCellValue(r, "Name"))).ToList()
+        Assert.Empty(s.Saying(Sub() sched.tabSchedMain.SelectedTabPage = sched.tabpageDates))
+        Assert.Empty(s.Saying(Sub() sched.bttnSave.PerformClick()))
+        sched.txtName.Text = "Shutdown"
+        sched.memoDesc.Text = "Plant closed"
+        sched.dateStart.EditValue = New Date(Today.Year, 12, 28)
+        sched.dateEnd.EditValue = New Date(Today.Year, 12, 30)
+        sched.timeStart.EditValue = New Date(Today.Year, 12, 28, 13, 0, 0)
+        sched.timeEnd.EditValue = New Date(Today.Year, 12, 28, 9, 0, 0)
+        Assert.Empty(s.Saying(Sub() sched.bttnSave.PerformClick()))
+        sched.gridviewDates.FocusedRowHandle = names().IndexOf("Shutdown")
+        Assert.Empty(s.Saying(Sub() sched.bttnEdit.PerformClick()))
+        sched.memoDesc.Text = "Plant shut"
+        Assert.Empty(s.Saying(Sub() sched.bttnSave.PerformClick()))
+        Assert.Equal({"12/28/" & Today.Year & " 13:00|12/30/" & Today.Year & " 09:00|Plant shut"},
+                     Rows("SELECT CONVERT(varchar(10), dSTART, 101) + ' ' + CONVERT(varchar(5), dSTART, 108), CONVERT(varchar(10), dEND, 101) + ' ' + CONVERT(varchar(5), dEND, 108), sNOTES FROM agHRSTAFFATTENDANCE WHERE sNAME = ?", "Shutdown"))
+        sched.gridviewDates.FocusedRowHandle = names().IndexOf("Shutdown")
+        Assert.Empty(s.Saying(Sub() sched.bttnDelete.PerformClick()))
+        Assert.DoesNotContain("Shutdown", names())
+    End Sub
+
+    ' HR's Overview, its bar closed and opened again, shows its scores at their height again.
+    <Fact>
+    Public Sub OverviewReopensAtItsHeight()
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnOverview.PerformClick())
+        Dim o = Session.Find(Of frmHROver)(hr)
+        Dim h = o.navMain.Height
+        Assert.Empty(s.Saying(Sub() o.navgroupMain.Expanded = False))
+        Assert.Empty(s.Saying(Sub() o.navgroupMain.Expanded = True))
+        Assert.Equal(h, o.navMain.Height)
+    End Sub
+
+    ' HR's Overview counts each day of an illness (the row the staff details' attendance page
+    ' writes) in its sick/absent days, the first and the last.
+    <Fact>
+    Public Sub OverviewCountsEachDayOfAnIllness()
+        Dim id = NewStaff("Ian", "Ill").myStaffID
+        s.Sql("INSERT INTO agHRSTAFFATTENDANCE (SYSHRSTAFFATTENDANCE, sSTAFFID, dSTART, dEND, sTYPE, sAUTHORISEDBY) VALUES (?, ?, ?, ?, ?, ?)",
+              990001, id, "01/06/" & Today.Year - 1, "01/07/" & Today.Year - 1, "Illness", "ADMIN")
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnOverview.PerformClick())
+        Dim b = Session.Find(Of frmHROverBrad)(Session.Find(Of frmHROver)(hr))
+        s.Boxes.Run(Sub() b.radioGroupChart.SelectedIndex = 0)
+        Assert.Empty(s.Saying(Sub() b.radioGroupChart.SelectedIndex = 3))
+        Dim r = Enumerable.Range(0, b.gridviewOver.RowCount).Single(Function(i) CStr(b.gridviewOver.GetRowCellValue(i, "Name")) = "Ian Ill")
+        Assert.Equal(2.0, CDbl(b.gridviewOver.GetRowCellValue(r, "myValue")))
+    End Sub
+
+    ' A course of a department chosen as a new course's prerequisite comes with its department,
+    ' and no message.
+    <Fact>
+    Public Sub PrerequisiteBringsItsDepartment()
+        EnterCourse("Manual Handling", "Administration")
+        Dim m = Session.Find(Of frmHRMaintenance)(Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR")))
+        Assert.Empty(s.Saying(Sub() m.bttnNew.PerformClick()))
+        Assert.Empty(s.Saying(Sub() m.comboCourses.EditValue = "Manual Handling"))
+        Assert.Equal({"Manual Handling", "Administration"}, {CStr(m.gridviewCourses.GetRowCellValue(0, "CourseName")), CStr(m.gridviewDepartments.GetRowCellValue(0, "DeptName"))})
+    End Sub
+
+    ' Maintenance's Correspondence page lists its events a level at a time: All, opened to its
+    ' divisions, a division opened to its departments, with no message.
+    <Fact>
+    Public Sub CorrespondenceEventsOpenToDepartments()
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
+        Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        s.Boxes.Run(Sub() m.tabMaint.SelectedTabPage = m.tabpageCorrespondence)
+        Dim c = Session.Find(Of frmHRMaintCorr)(m.tabpageCorrespondence)
+        Assert.Empty(s.Saying(Sub() c.gridviewEvents.ExpandMasterRow(0)))
+        Dim divs = DirectCast(c.gridviewEvents.GetDetailView(0, 0), DevExpress.XtraGrid.Views.Grid.GridView)
+        Assert.Empty(s.Saying(Sub() divs.ExpandMasterRow(0)))
+        Assert.Equal("Department", DirectCast(divs.GetDetailView(0, 0), DevExpress.XtraGrid.Views.Grid.GridView).Columns("sAREA").Caption)
+    End Sub
+
+    ' Maintenance's Hours page: a template of three weeks (a name added with its box's button, Add
+    ' Week twice), Monday set on week 2 and applied from week 3, week 2 removed (Yes): the week
+    ' now second shows no Monday, and Apply (offered once Tuesday is ticked and unticked) writes
+    ' none to any week.
+    <Fact>
+    Public Sub RemovedWeekLeavesNoTimesBehind()
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
+        Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        s.Boxes.Run(Sub() m.tabMaint.SelectedTabPage = m.tabpageHours)
+        Dim h = Session.Find(Of frmHRMaintHours)(m.tabpageHours)
+        h.bttnEditAdd.Text = "Shifts"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Empty(s.Saying(Sub() press.Invoke(h.bttnEditAdd, {h.bttnEditAdd.Properties.Buttons(0)})))
+        Assert.Empty(s.Saying(Sub() h.listTemplate.SelectedIndex = h.listTemplate.FindStringExact("Shifts")))
+        Assert.Empty(s.Saying(Sub() h.bttnAddWeek.PerformClick()))
+        Assert.Empty(s.Saying(Sub() h.bttnAddWeek.PerformClick()))
+        Dim week = Sub(i As Integer) Assert.Empty(s.Saying(Sub() h.listWeek.SelectedIndex = i))
+        week(1)
+        h.chkMonday.Checked = True
+        h.timeStartMonday.EditValue = New Date(2000, 1, 1, 9, 0, 0)
+        week(2)
+        Assert.Empty(s.Saying(Sub() h.bttnApplyChanges.PerformClick()))
+        week(1)
+        Assert.Equal({"Remove Selected Week?"}, s.Saying(Sub() h.bttnRemoveWeek.PerformClick()))
+        week(1)
+        Assert.False(h.chkMonday.Checked)
+        h.chkTuesday.Checked = True
+        h.chkTuesday.Checked = False
+        Assert.Empty(s.Saying(Sub() h.bttnApplyChanges.PerformClick()))
+        Assert.Equal({"1|", "2|"}, Rows("SELECT iWEEK, ISNULL(CONVERT(varchar(5), dMONSTART, 108), '') FROM agHRSTAFFHOURS WHERE sDESC = ? ORDER BY iWEEK", "Shifts"))
+    End Sub
+
+    ' Maintenance's Time and Attendance page filters its staff by the department chosen on it: a
+    ' department with no staff lists none.
+    <Fact>
+    Public Sub TimeAndAttendanceFiltersByDepartment()
+        NewStaff("Tara", "Filter")
+        AddDepartment(940001, "Warehouse")
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
+        Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        Assert.Empty(s.Saying(Sub() m.tabMaint.SelectedTabPage = m.tabpageTimeAndAttendance))
+        Assert.NotEqual(0, m.gridviewStaffAssign.RowCount)
+        m.comboDept.SelectedItem = "Warehouse"
+        Assert.Empty(s.Saying(Sub() m.bttnFilter.PerformClick()))
+        Assert.Equal(0, m.gridviewStaffAssign.RowCount)
+    End Sub
+
+    ' A training plan as HR's maintenance screen makes one (New Plan, a name, a course, Save),
+    ' then chosen, Edit Plan and saved again: no message, and the plan keeps its one course.
+    <Fact>
+    Public Sub PlanSavedAgainKeepsItsCourse()
+        EnterCourse("Fire Safety")
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnMaint.PerformClick())
+        Dim m = Session.Find(Of frmHRMaintenance)(hr)
+        s.Boxes.Run(Sub() m.tabMaint.SelectedTabPage = m.XtraTabPage1)
+        m.XtraTabControl3.SelectedTabPage = m.tabpagePlans
+        Assert.Empty(s.Saying(Sub() m.bttnNewPlan.PerformClick()))
+        m.txtPlanName.Text = "Induction"
+        m.memoPlanDesc.Text = "First week"
+        Assert.Empty(s.Saying(Sub() m.comboPlanCourse.EditValue = "Fire Safety"))
+        Assert.Empty(s.Saying(Sub() m.bttnPlanSave.PerformClick()))
+        m.gridViewPlans.FocusedRowHandle = Enumerable.Range(0, m.gridViewPlans.RowCount).Single(Function(r) CStr(m.gridViewPlans.GetRowCellValue(r, "Plan Name")) = "Induction")
+        Assert.Empty(s.Saying(Sub() m.bttnEditPlan.PerformClick()))
+        Assert.Empty(s.Saying(Sub() m.bttnPlanSave.PerformClick()))
+        Assert.Equal({"Fire Safety"}, Rows("SELECT c.sCOURSENAME FROM agHRTRAININGPLANDETAIL d JOIN agHRTRAININGPLANS p ON p.SYSHRTRAININGPLANS = d.iPLANID JOIN agHRTRAININGCOURSES c ON c.SYSHRTRAININGCOURSES = d.iCOURSEID WHERE p.sPLANNAME = ?", "Induction"))
+    End Sub
+
     ' Time and Attendance opens in the HR screen with no message; its card view of who is in is
     ' painted once, not over and over.
     <Fact>
@@ -829,6 +1055,51 @@ Public Class HrJobs
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
         Assert.Empty(s.Saying(Sub() hr.barbttnTimeAndAttendance.PerformClick()))
         Assert.IsType(Of frmHRTimeAndAttendance)(hr.tbMain.SelectedTabPage.Controls(0))
+    End Sub
+
+    ' A member of staff with no HR details yet (the first user) opens with their name.
+    <Fact>
+    Public Sub StaffViewShowsAMemberWithNoHRDetails()
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "System Administrator")
+        s.Boxes.Run(Sub() cal.bttnStaffView.PerformClick())
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Assert.Equal({"System", "Administrator"}, {d.txtForename.Text, d.txtSurname.Text})
+    End Sub
+
+    ' Time and Attendance's Staff Movements filters the movements by a department chosen in its list
+    ' (the dates cleared, so that only the department filters).
+    <Fact>
+    Public Sub StaffMovementsFiltersByDepartment()
+        Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
+        s.Boxes.Run(Sub() hr.barbttnTimeAndAttendance.PerformClick())
+        Dim t = DirectCast(hr.tbMain.SelectedTabPage.Controls(0), frmHRTimeAndAttendance)
+        Assert.Empty(s.Saying(Sub() t.tabAttend.SelectedTabPage = t.tabpageMovements))
+        t.dateeditFrom.EditValue = Nothing
+        t.dateeditTo.EditValue = Nothing
+        t.comboDepts.EditValue = "Administration"
+        Assert.Empty(s.Saying(Sub() t.bttnFilter.PerformClick()))
+    End Sub
+
+    ' Sickness and Holidays saves a paid day's holiday for a member who started this month (their
+    ' first year's share of leave lets it through) with no message.
+    <Fact>
+    Public Sub SicknessAndHolidaysSavesAPaidDayOfANewMember()
+        Dim hal = NewStaff("Hal", "Holiday").myStaffID
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Hal Holiday")
+        s.Boxes.Run(Sub() cal.bttnStaffView.PerformClick())
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Assert.Empty(s.Saying(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageSicknessAndHolidays))
+        d.bttnViewAdd.PerformClick()
+        d.comboType.EditValue = "Holiday"
+        d.comboDateStart.EditValue = Today
+        d.comboDateEnd.EditValue = Today
+        d.chkPayed.Checked = True
+        Assert.Empty(s.Saying(Sub() d.bttnEditSave.PerformClick()))
+        Assert.Equal({"Holiday|True"}, Rows("SELECT sTYPE, bPAYED FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ?", hal))
     End Sub
 
 End Class

@@ -610,6 +610,29 @@ Public Class FinanceJobs
         Assert.Equal({"Are you sure? This will take the itmes out of the box."}, s.Saying(Sub() f.btnRemoveItems.PerformClick()))
         Assert.Equal(s3GBCode.cnstASSEMBLED, s.Scalar("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", lineId))
     End Sub
+    ' Factory Order Line Collation: a line packed into a box is back to assembled once the box is
+    ' removed (Remove Box, Yes), as when it is taken out of the box.
+    <Fact>
+    Public Sub FactoryOrderLineCollationRemovingABoxUnpacksItsLines()
+        Dim ord = LiveOrder("Hill Farm", "Kitchen 3", "Packed")
+        Dim f = Session.Find(Of frmBoxColl)(s.OpenBehindGate("Dispatch", "Factory Order Line Collation"))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxMaint)
+        f.txtNewBoxTypeName.Text = "Crate"
+        f.GridViewProdTypes.SetRowCellValue(Enumerable.Range(0, f.GridViewProdTypes.RowCount).Single(Function(i) CStr(f.GridViewProdTypes.GetRowCellValue(i, "Type Desc")) = "Cabinets"), "Include", True)
+        Assert.Empty(s.Saying(Sub() f.btnCreateNewBoxType.PerformClick()))
+        s.Boxes.Run(Sub() f.xtcBox.SelectedTabPage = f.xtpBoxItems)
+        f.txtFindOrder.Text = ord.ToString()
+        s.Boxes.Run(Sub() f.txtFindOrder.Controls.OfType(Of Button)().First().PerformClick())
+        Assert.Empty(s.Saying(Sub() f.btnCreateBox.PerformClick()))
+        Dim line = Enumerable.Range(0, f.GridViewItems.RowCount).Single(Function(i) CStr(f.GridViewItems.GetRowCellValue(i, "Code")) = "BASE600")
+        Dim lineId = f.GridViewItems.GetRowCellValue(line, "ID")
+        f.GridViewItems.SetRowCellValue(line, "Tick", True)
+        Assert.Empty(s.Saying(Sub() f.btnUpdate.PerformClick()))
+        Assert.Equal(s3GBCode.cnstPACKED, s.Scalar("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", lineId))
+        Assert.Equal({"Are you sure? This will empty the contents of the box and any other boxes within it."}, s.Saying(Sub() f.btnRemoveBox.PerformClick()))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3FOCOLL WHERE ORDERID = ?", ord))
+        Assert.Equal(s3GBCode.cnstASSEMBLED, s.Scalar("SELECT sDETPROG FROM s3ORDERDETAIL WHERE SYSID = ?", lineId))
+    End Sub
     ' The Purchasing menu's other screens, and PO Invoicing, open on the buyer's data without a
     ' message; Suppliers shows the first supplier with the document stored for it. (PO Collation is
     ' left out: see the report.)

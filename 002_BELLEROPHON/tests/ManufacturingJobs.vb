@@ -548,6 +548,21 @@ Public Class ManufacturingJobs
         Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
+    ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
+    ' printer on this machine, tries the default one and says it could not print.
+    <Theory>
+    <InlineData("Factory Orders")>
+    <InlineData("Factory Orders Shop Floor")>
+    Public Sub FactoryOrdersSayWhenTheyCannotPrintBarCodes(ByVal item As String)
+        Dim f As Form = If(item = "Factory Orders", CType(Session.Find(Of frmFactOrders2)(Open(item)), Form), Session.Find(Of frmFactOrders2SF)(Open(item)))
+        Dim find = Function(name As String) f.Controls.Find(name, True).Single()
+        CType(find("dtpTo"), DateTimePicker).Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() CType(find("btnRefreshList"), Button).PerformClick())
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() CType(find("btnPrintBarCodes"), Button).PerformClick())
+        Assert.Equal({"Print Bar Codes for all Orders in the List?", "There was an Error Printing the Bar Codes."}, s.Boxes.Said.Skip(n))
+    End Sub
+
     ' Veneers, Mullions, Specials & Sprayshop lists the live normal orders due within the dates asked for.
     <Fact>
     Public Sub VeneersListsTheLiveOrders()

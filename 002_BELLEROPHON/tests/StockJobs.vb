@@ -613,6 +613,21 @@ Public Class StockJobs
         Assert.Equal("DN-77", s.Scalar("SELECT ID FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
     End Sub
 
+    ' Goods In: a new delivery note whose time is not a time is not saved, and the program says so
+    ' instead of failing.
+    <Fact>
+    Public Sub GoodsInSaysANotesTimeIsNotATime()
+        Supplier("TMS", "Time Supplies")
+        Dim f = Session.Find(Of frmGoodsIn)(s.OpenFresh("Goods In", "Delivery Notes"))
+        f.tbSup.Text = "Time Supp"
+        s.Picking(Sub() f.btSupFind.PerformClick())
+        s.Picking(Sub() f.btRecBy.PerformClick())
+        f.tbDispatch.Text = "DN-78"
+        f.tbTime.Text = "half nine"
+        Assert.StartsWith("Error :", s.Saying(Sub() f.btnNewPO.PerformClick()).Single())
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3DISPATCHNOTES WHERE DISPNO = ?", "DN-78"))
+    End Sub
+
     ' Stock Valuations values a bought-in item at its default supplier's cost times its current
     ' level, by range: nothing while none is in stock (and says why), 40 once 5 at 8 are booked in.
     <Fact>

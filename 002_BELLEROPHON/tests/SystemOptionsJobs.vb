@@ -343,6 +343,23 @@ Public Class SystemOptionsJobs
         Assert.Equal({"Customer Type", "End User"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
     End Sub
 
+    ' Report Admin adds a column to the System division under a title that Retail's column has.
+    <Fact>
+    Public Sub ReportAdminAddsATitleAnotherDivisionHas()
+        Dim m = s.SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = s.Screen(Of frmIntakeAnalysisAdmin)(m, m.bbiReportAdmin)
+        f.txtColType.SelectedItem = "FINANCIAL"
+        f.chLBInvField.SelectedItem = "List Price"
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton1))
+        f.txtColName.Text = "Sales"
+        For Each division In {"Retail", "System"}
+            f.cbDivision.SelectedItem = division
+            s.Boxes.Run(Sub() Session.Click(f.btnAdd))
+        Next
+        Assert.Equal(2, Count("SELECT COUNT(*) FROM agINTAKEANALYSIS2 WHERE colTitle = ?", "Sales"))
+    End Sub
+
     ' SQL Script Tool runs the script the user types: a change says how many rows it touched, a
     ' query fills the grid.
     <Fact>
