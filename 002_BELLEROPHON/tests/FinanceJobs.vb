@@ -108,7 +108,7 @@ Public Class FinanceJobs
             Assert.Empty(s.Saying(Sub() store.btnImportNewRep.PerformClick()))
         Finally
             t.Stop()
-            IO.Directory.Delete(folder, True)
+            IO.File.Delete(file)   ' (the folder stays: Mono's file dialog opens next in the last folder used, and loops in one that is gone)
         End Try
         Return CInt(store.gvReports.GetRowCellValue(Enumerable.Range(0, store.gvReports.RowCount).Single(Function(i) CStr(store.gvReports.GetRowCellValue(i, "Report Name")) = name), "ID"))
     End Function

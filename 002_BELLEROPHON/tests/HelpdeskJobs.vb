@@ -164,7 +164,7 @@ Public Class HelpdeskJobs
         s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
         Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
         Assert.Empty(s.WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
-        IO.Directory.Delete(folder, True)
+        IO.File.Delete(report)   ' (the folder stays: Mono's file dialog opens next in the last folder used, and loops in one that is gone)
         Dim id = CInt(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Jobs by type"), "ID"))
         Assert.Equal("Jobs by type", Text.Encoding.ASCII.GetString(DirectCast(s.Sql("SELECT rREPORT FROM s3REPORTSTORE WHERE SYSID = ?", id).Fields(0).Value, Byte())))
         Dim n = s.Boxes.Said.Count
