@@ -279,6 +279,7 @@ Partial Public Class frmExpectedDels
                         For Each myNodeB In myTV.Nodes
 
                             For Each myNodeC In myNodeB.Nodes
+                                ' The flag is reset per PO node.
                                 myCheckedCount = False
                                 For Each myNodeD In myNodeC.Nodes
 
@@ -348,9 +349,6 @@ Partial Public Class frmExpectedDels
                                 End If  'checked items found
 
                             Next  'myNodeC
-
-                            ' The flag is reset per PO node and again per second-level node.
-                            myCheckedCount = False
 
                         Next  'myNodeB
 

@@ -233,24 +233,6 @@ Partial Public Class frmFactOrders2SF
             CalcAssembledUnits()
         End If
     End Sub
-    ''' <summary>
-    ''' Errors are swallowed here. SaveData, UpdateData and DelData let them reach the caller.
-    ''' myValue is inserted verbatim, so a text value must carry its own quotes.
-    ''' </summary>
-    Private Sub UpdateTable(ByVal myTable As String, ByVal myField As String, ByVal myValue As String, ByVal myWhere As String)
-        Dim mySQL As String = ""
-        Dim myData As New OleDb.OleDbCommand
-        Dim myDad As frmBellerophon = Me.myDad
-
-        Try
-            mySQL = "UPDATE " & myTable & " SET " & myField & "=" & myValue & " WHERE " & myWhere
-            myData.CommandText = mySQL
-            myData.Connection = myDad.myOleConnection
-            myData.ExecuteScalar()
-        Catch Ex As Exception
-
-        End Try
-    End Sub
     Private Sub SaveData(ByVal myTable As String, ByVal myFields As String, ByVal myValues As String)
         Dim mySQL As String = "INSERT INTO " & myTable & " (" & myFields & ") VALUES (" & myValues & ")"
         Dim myData As New OleDb.OleDbCommand

@@ -548,8 +548,6 @@ Partial Public Class frmHRCalendar
                     myWeek = 0
                 End If
 
-                If myWeek = 0 Then myWeek = WeeksInIt
-
             End If
         Else
             myWeek = 0
