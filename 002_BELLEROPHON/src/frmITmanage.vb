@@ -80,8 +80,8 @@ Public Class frmITmanage
 
     ' find the forename and surnames from the users table
     Public Sub GetUsername()
+        Dim rsUsers As New Recordset
         Try
-            Dim rsUsers As New Recordset
             Dim strSQL As String
 
             ' Str$ puts a leading space before a positive number, which the SQL ignores. If no row
@@ -95,6 +95,8 @@ Public Class frmITmanage
             mySurname = rsUsers.Fields("SURNAME").Value
         Catch ex As Exception
             cMsgBox("Ok", "Cancel", "User Name Not Found", "Error", False, False)
+        Finally
+            If rsUsers.State = ObjectStateEnum.adStateOpen Then rsUsers.Close()
         End Try
     End Sub
 
@@ -158,6 +160,8 @@ Public Class frmITmanage
             rsITHD.Close()
         Catch ex As Exception
             cMsgBox("Ok", "Cancel", "Error In IT Staff Lookup.", "Error", False, False)
+        Finally
+            If rsITHD IsNot Nothing AndAlso rsITHD.State = ObjectStateEnum.adStateOpen Then rsITHD.Close()
         End Try
 
     End Sub
@@ -484,16 +488,16 @@ Public Class frmITmanage
             myStartDay = 1
             ' find the last day of the chosen month
             myEndDay = System.DateTime.DaysInMonth(myYear, myMonth)
-            'put first day in with month and year - use slashes for date
-            myFirst = CDate(myStartDay.ToString & "/" & myMonth.ToString & "/" & myYear.ToString)
-            ' put second day in with month and year - use slashes
-            mySecond = CDate(myEndDay.ToString & "/" & myMonth.ToString & "/" & myYear.ToString)
-            ' first formatting to day, month, year from month, day, year
-            myStart = CDate(Format(myFirst, "dd/MM/yyyy"))
+            'put first day in with month and year
+            myFirst = New Date(myYear, myMonth, myStartDay)
+            ' put second day in with month and year
+            mySecond = New Date(myYear, myMonth, myEndDay)
+            ' first date of the range
+            myStart = myFirst
 
 
-            ' second formatting to day, month, year from month, day, year
-            myEnd = CDate(Format(mySecond, "dd/MM/yyyy"))
+            ' second date of the range
+            myEnd = mySecond
 
             ' Each assignment fires a ValueChanged handler, so the summary is recalculated once
             ' after dtpFrom changes (with the old dtpTo) and again after dtpTo changes.
