@@ -104,6 +104,8 @@ Public Class frmImport
         If cMsgBox("Yes", "No", "Are you Sure you want to Update the Supplier Information?", "Please Confirm", False, False) = 1 Then
             If dgvImp.RowCount < 1 Then
                 cMsgBoxOK("Ok", "No Data to Update.", "Data Error.", False, False)
+            ElseIf Not cbUseSuppID.Checked AndAlso cbSupplier.SelectedIndex < 0 Then
+                cMsgBoxOK("Ok", "Please select a Supplier.", "Data Error.", False, False)
             Else
                 Try
                     Dim row As DataGridViewRow
@@ -130,19 +132,20 @@ Public Class frmImport
                     ' never goes past its limit.
                     pb1.Maximum = dgvImp.Rows.Count
                     For Each row In dgvImp.Rows
-                        ' A null cell throws here and skips the rest of this row's fields. Those
-                        ' variables then keep the values they held before.
+                        ' A null cell is read as an empty string, so no field keeps the value
+                        ' it held for the row before. The grid's empty new row still throws on
+                        ' its first cell, so it repeats the row before and writes no empty values.
                         Try
                             ' The cell indexes follow the column order set in Button1_Click: 0
                             ' DELETE, 1 SUPP ID, 4 SUPP CODE, 5 DESCRIPTION, 6 RETAIL, 7
                             ' COMMERCIAL, 8 NEW CODE, 9 LIST.
                             del = row.Cells(0).Value.ToString
-                            STOCKCODE = row.Cells(4).Value.ToString 'SUPP CODE
-                            CUSTDESC = row.Cells(5).Value.ToString 'DESC
-                            CUSTCOST = row.Cells(6).Value.ToString ' RETAIL COST
-                            CUSTPRICE = row.Cells(7).Value.ToString 'COMMERCIAL PRICE
-                            NEWSTOCKCODE = row.Cells(8).Value.ToString 'NEW CODE
-                            CUSTLIST = row.Cells(9).Value.ToString 'LIST PRICE
+                            STOCKCODE = Convert.ToString(row.Cells(4).Value) 'SUPP CODE
+                            CUSTDESC = Convert.ToString(row.Cells(5).Value) 'DESC
+                            CUSTCOST = Convert.ToString(row.Cells(6).Value) ' RETAIL COST
+                            CUSTPRICE = Convert.ToString(row.Cells(7).Value) 'COMMERCIAL PRICE
+                            NEWSTOCKCODE = Convert.ToString(row.Cells(8).Value) 'NEW CODE
+                            CUSTLIST = Convert.ToString(row.Cells(9).Value) 'LIST PRICE
                         Catch ex As Exception
                         End Try
 
