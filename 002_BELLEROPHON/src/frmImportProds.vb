@@ -80,13 +80,15 @@ Private Structure Edgeinfo
                 Try
                     While Not .EndOfData
                         ' CSV fields fill the grid by position: code, description, retail price,
-                        ' commercial price. A parse error stops the read, and rows already added
-                        ' stay in the grid.
+                        ' commercial price. A parse error stops the read, clears the grid and is
+                        ' passed on to the caller.
                         dgvImp.Rows.Add(.ReadFields)
                     End While
                 Catch ex As Exception
                     Cursor.Current = Cursors.Default
                     tbFileName.Text = "Unable to read the CSV file. This program will only read Comma Seperated Value Files. (" & ex.ToString & ")"
+                    dgvImp.Rows.Clear()
+                    Throw
                 End Try
             End With
         End Using
@@ -579,8 +581,15 @@ Private Structure Edgeinfo
                     If Not Trim(sCode) = "" Then
                         'See if it already exists...
                         If CheckExists(sCode) = False Then
-                            AddStock(sCode, sDesc)
-                            iAdd = iAdd + 1
+                            Try
+                                AddStock(sCode, sDesc)
+                                iAdd = iAdd + 1
+                            Catch ex As Exception
+                                iErr = iErr + 1
+                                lvErrs.Items.Add(sCode)
+                                btnAddProds.Enabled = True
+                                Cursor.Current = Cursors.Default
+                            End Try
                         Else
 
                             UpdateStock()
@@ -591,15 +600,15 @@ Private Structure Edgeinfo
                 If iErr > 0 Then
                     'They are errors...
                     If iAdd > 0 Or iUpdate > 0 Then
-                        ' These totals use dgvImp.Rows.Count, which counts skipped blank rows and
-                        ' the placeholder row as well.
-                        cMsgBoxOK("Ok", "Out of " & dgvImp.Rows.Count.ToString & " Codes " & iErr.ToString & " were not Added/Updated. Click 'View Error Code List' to see a list of Codes that had problems.", "Part Success", False, False)
+                        ' These totals count only rows with a code, so skipped blank rows and
+                        ' the placeholder row are left out.
+                        cMsgBoxOK("Ok", "Out of " & (iAdd + iUpdate + iErr).ToString & " Codes " & iErr.ToString & " were not Added/Updated. Click 'View Error Code List' to see a list of Codes that had problems.", "Part Success", False, False)
                     Else
-                        cMsgBoxOK("Ok", dgvImp.Rows.Count.ToString & " Codes were not Added/Updated.", "Failed", False, False)
+                        cMsgBoxOK("Ok", iErr.ToString & " Codes were not Added/Updated.", "Failed", False, False)
                     End If
 
                 Else
-                    cMsgBoxOK("Ok", dgvImp.Rows.Count.ToString & " Codes were successfully Added/Updated." & vbCrLf & "Codes Added: " & iAdd.ToString & vbCrLf & "Codes Updated: " & iUpdate.ToString, "Success", False, False)
+                    cMsgBoxOK("Ok", (iAdd + iUpdate).ToString & " Codes were successfully Added/Updated." & vbCrLf & "Codes Added: " & iAdd.ToString & vbCrLf & "Codes Updated: " & iUpdate.ToString, "Success", False, False)
                 End If
             End If
         End If
