@@ -56,6 +56,7 @@ Public Class frmIntakeAnalysis
             cbFinYear.SelectedText = getCurrYear()
             popWeekNo()
         End If
+        rsTemp.Close()
     End Sub
     Private WithEvents m_PrintDocument As Printing.PrintDocument
     Private m_PrintBitmap As Bitmap
@@ -83,6 +84,8 @@ Public Class frmIntakeAnalysis
         BitBlt(tgtHDC, 0, 0, XtraTabPage1.DisplayRectangle.Width, (XtraTabPage1.DisplayRectangle.Height), srcHDC, 0, 0, SRCCOPY)
         formGraphics.ReleaseHdc(srcHDC)
         g.ReleaseHdc(tgtHDC)
+        formGraphics.Dispose()
+        g.Dispose()
 
         ' Writes the capture to the same file every time, replacing the previous one.
         formImage.Save(cnstFILEPATH & "pic.bmp")
@@ -240,6 +243,7 @@ Public Class frmIntakeAnalysis
                 Else
                     bDatesCreated = False
                 End If
+                rsTemp.Close()
             Else
                 startDateLY = CDate(startDate).AddYears(-1)
                 endDateLY = CDate(endDate).AddYears(-1)
@@ -270,6 +274,9 @@ Public Class frmIntakeAnalysis
                             startDateLY = rsTemp.Fields("pPERIODSTART").Value
                             endDateLY = rsTemp.Fields("pPERIODEND").Value
                             bDatesCreated = True
+                            rsTemp.Close()
+                        Else
+                            bDatesCreated = False
                             rsTemp.Close()
                         End If
 
@@ -313,6 +320,9 @@ Public Class frmIntakeAnalysis
                             rsTemp.MoveFirst()
                             endDateLY = rsTemp.Fields("pPERIODEND").Value
                             bDatesCreated = True
+                            rsTemp.Close()
+                        Else
+                            bDatesCreated = False
                             rsTemp.Close()
                         End If
                     Else
@@ -398,8 +408,8 @@ Public Class frmIntakeAnalysis
 
                     ' Week 1 starts on a Monday near 1 January. Friday, Saturday and Sunday move
                     ' forward to the next Monday, Thursday moves back three days to Monday, and
-                    ' Monday stays. Tuesday and Wednesday are handled below by stepping back one
-                    ' day.
+                    ' Monday stays. Tuesday and Wednesday are handled below by stepping back to the
+                    ' Monday before.
                     If d1.DayOfWeek = DayOfWeek.Friday Or d1.DayOfWeek = DayOfWeek.Saturday Or d1.DayOfWeek = DayOfWeek.Sunday Then
                         bFriSta = True
                     End If
@@ -421,10 +431,10 @@ Public Class frmIntakeAnalysis
 
                         d2 = CDate(Format(Now, "dd/MM/yyyy"))
                         j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
-                        ' Net effect: d2 ends one day before d1 whatever today's date is, since j
-                        ' is the day count from d1 to today plus one. Example: if 1 January is a
+                        ' Net effect: d2 ends on the Monday before d1 whatever today's date is.
+                        ' Example: if 1 January is a
                         ' Tuesday, d1 stays on that Tuesday and d2 becomes Monday 31 December.
-                        d2 = d2.AddDays(0 - j)
+                        d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
                     Else
                         d2 = d1
                     End If
@@ -491,7 +501,7 @@ Public Class frmIntakeAnalysis
 
                         d2 = CDate(Format(Now, "dd/MM/yyyy"))
                         j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
-                        d2 = d2.AddDays(0 - j)
+                        d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
                     Else
                         d2 = d1
                     End If
@@ -591,7 +601,7 @@ Public Class frmIntakeAnalysis
 
                 d2 = CDate(Format(Now, "dd/MM/yyyy"))
                 j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
-                d2 = d2.AddDays(0 - j)
+                d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
             Else
                 d2 = d1
             End If
@@ -750,7 +760,12 @@ Public Class frmIntakeAnalysis
             cMsgBoxOK("OK", "There are no periods setup for the previous financial year so last year totals and difference column will not be shown.", "No periods", False, True)
         End If
 
+        Dim oldConts(XtraScrollableControl1.Controls.Count - 1) As Control
+        XtraScrollableControl1.Controls.CopyTo(oldConts, 0)
         XtraScrollableControl1.Controls.Clear()
+        For Each oldCont As Control In oldConts
+            If TypeOf oldCont Is ucAnalCont Then oldCont.Dispose()
+        Next
 
 
         ' bDatesCreated is set by setDates and stays False until a lookup succeeds.
