@@ -253,6 +253,7 @@ Partial Public Class frmIntakeAnalysisAdmin
         Me.y = 5
         Me.numBoxes = 0
         Me.equation = ""
+        Me.fieldAdded = False
         Me.LabelControl3.Text = ""
 
         clearAll(Me.CheckedListBoxControl1, Me.CheckedListBoxControl1.Items.Count - 1)
@@ -290,6 +291,8 @@ Partial Public Class frmIntakeAnalysisAdmin
             cMsgBoxOK("OK", "No division selected.", "Error", True, True)
         ElseIf Me.cbGrouping.Text = "" Then
             cMsgBoxOK("OK", "No grouping selected.", "Error", True, True)
+        ElseIf rdID = 0 Then
+            cMsgBoxOK("OK", "Division selected not recognised.", "Error", True, True)
         Else
             custTypeCol = Me.lbCustTypes.CheckedItems
 
