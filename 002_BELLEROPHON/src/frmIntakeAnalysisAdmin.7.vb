@@ -293,7 +293,7 @@ Partial Public Class frmIntakeAnalysisAdmin
 
         ' FIELDORDER is 1-based and follows the on-screen order of visible columns, so the third
         ' visible column gets 3.
-        For myCount = 0 To gvColCount - 1
+        For myCount = 0 To Me.GridView3.Columns.View.VisibleColumns.Count - 1
             fieldName = "" & Me.GridView3.Columns.View.VisibleColumns(myCount).FieldName
 
             ' All updates are joined into one command text, separated by ";" and a newline. The
