@@ -119,6 +119,7 @@ Public Class frmInvoiceAdmin
             ' Width comes from the primary screen minus the nbcMain width and a 40px margin, not
             ' from this form.
             frmWidth = Screen.PrimaryScreen.Bounds.Width - myDad.nbcMain.Width - 40 'what's the width of the form?
+            i = 0
             Do While rsEntity.EOF = False
                 Dim myLabel As New LabelControl
                 Dim myTextEdit As New TextEdit
@@ -169,6 +170,7 @@ Public Class frmInvoiceAdmin
             Loop
 
         End If
+        rsEntity.Close()
 
         ' Splits the strip evenly between the up and down buttons.
         Me.SplitContainerControl2.SplitterPosition = Me.SplitContainerControl2.DisplayRectangle.Height / 2
@@ -177,6 +179,7 @@ Public Class frmInvoiceAdmin
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         'Test to make sure that the Field is not already in use
         vatID = GetID("sysID", "s3EXTERNAL", "eDESCRIPTION = '" & Replace(ComboBoxEdit1.Text, "'", "''") & "'", myDad)
+        If CheckEdit1.CheckState <> CheckState.Checked Then vatID = 0
         If TextEdit1.Text = "" Then
             cMsgBoxOK("OK", "You need to enter a field name", "Error", True, True)
             Exit Sub
@@ -453,10 +456,13 @@ Public Class frmInvoiceAdmin
         End If
 
         Dim SQLCmd As New OleDb.OleDbCommand
-        Dim strSQL As String = "DELETE FROM agINVOICEVALUES WHERE SYSINVOICEVALUES = " & invoiceID
+        ' Rows after the deleted one move up by one so iORDER keeps running 0 to n-1.
+        Dim strSQL As String = "UPDATE agINVOICEVALUES SET iORDER = iORDER - 1 WHERE iORDER > (SELECT iORDER FROM agINVOICEVALUES WHERE SYSINVOICEVALUES = ?);" & _
+                               "DELETE FROM agINVOICEVALUES WHERE SYSINVOICEVALUES = " & invoiceID
 
         SQLCmd.Connection = myDad.myOleConnection
         SQLCmd.CommandText = strSQL
+        SQLCmd.Parameters.AddWithValue("@id", invoiceID)
 
         Try
             SQLCmd.ExecuteScalar()
