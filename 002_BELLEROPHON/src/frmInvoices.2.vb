@@ -87,8 +87,8 @@ Partial Public Class frmInvoices
 
     Private Sub ShowOrds(ByVal myDateFilter As String, ByVal myFindOrdNo As String, ByVal myOutletFilter As String, ByVal myMainOrdType As String, ByVal myMissedOrds As String)
 
+        Dim myOrds As New ADODB.Recordset
         Try
-            Dim myOrds As New ADODB.Recordset
             Dim myOrdSQL As String = ""
             Dim myLevel3FilerSQL As String = ""
             Dim myAdditionalOrds As New ADODB.Recordset
@@ -212,6 +212,8 @@ Partial Public Class frmInvoices
 
             cMsgBoxOK("Ok", "There was an Error Showing the Orders.", "Error", False, False)
 
+        Finally
+            If (myOrds.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then myOrds.Close()
         End Try
 
 
