@@ -350,9 +350,12 @@ Partial Public Class frmInvoices
             If sToEmailAddress <> "" Then
                 ' Every single email exports to the same fixed file, s3INVOICE.pdf. If the
                 ' attachment from an earlier send still holds the file, the export throws and the
-                ' catch below reports it as "busy".
+                ' catch below reports the error.
                 myDataRPT.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, cnstFILEPATH & "s3INVOICE.pdf")
                 Dim att As New System.Net.Mail.Attachment(cnstFILEPATH & "s3INVOICE.pdf")
+                Dim attCust As New System.Net.Mail.Attachment(cnstFILEPATH & "s3INVOICE.pdf")
+
+                SendEmail(cnstOrdersEmail, sToEmailAddress, "Invoice SO" & Trim(myOrdNo), "Please find attached your invoice.", False, attCust, "")
 
                 SendEmail(cnstOrdersEmail, cnstInvoiceEmailCopy, "Invoice Copy SO" & Trim(myOrdNo), "This is to confirm that " & myDad.lbluser.Text & " has emailed the attached invoice to '" & sToCustName & "'." & vbCrLf & vbCrLf & "Please use this copy for your records.", False, att, "")
                 cMsgBoxOK("Ok", "The Email was Sent to the Customer.", "Success", False, False)
@@ -360,7 +363,7 @@ Partial Public Class frmInvoices
                 cMsgBoxOK("Ok", "Cannot Send Email as the Customer has no Email Address Setup.", "No Email Address", False, False)
             End If
         Catch ex As Exception
-            cMsgBoxOK("Ok", "Cannot Send at this time as a Previous Invoice is being sent. Please wait a few moments and try again.", "Busy", False, False)
+            cMsgBoxOK("Ok", "There was an Error Sending the Email." & vbCrLf & ex.Message, "Error", False, False)
         End Try
 
     End Sub
@@ -435,6 +438,7 @@ Partial Public Class frmInvoices
                 ' The button stays disabled while the PDFs are built and sent, and is enabled
                 ' again on both outcomes below.
                 btnEmailTicked.Enabled = False
+                Try
 
                 ' The ListBox is only a list of PDF paths handed to SendEmailWithFiles.
                 Dim myList As New ListBox
@@ -485,7 +489,7 @@ Partial Public Class frmInvoices
                         myOrdText = Mid(myOrdText, 1, Len(myOrdText) - 2)
 
                         ' The Multiple Orders to Send Has been created so Send it now...
-                        SendEmailWithFiles(cnstOrdersEmail, "invoice-test@mail.example", "TEST", "TEST", False, myList, "")
+                        SendEmailWithFiles(cnstOrdersEmail, sToEmailAddress, myOrdText, "Please find attached your invoices.", False, myList, "")
 
                         SendEmailWithFiles(cnstOrdersEmail, cnstInvoiceEmailCopy, myOrdText, "This is to confirm that " & myDad.lbluser.Text & " has emailed the attached invoices to '" & sToCustName & "'." & vbCrLf & vbCrLf & "Please use this copy for your records.", False, myList, "")
 
@@ -498,6 +502,11 @@ Partial Public Class frmInvoices
                         cMsgBoxOK("Ok", "Cannot Send Email as the Customer has no Email Address Setup.", "No Email Address", False, False)
                     End If
                 End If
+                Catch ex As Exception
+                    Cursor.Current = Cursors.Default
+                    btnEmailTicked.Enabled = True
+                    cMsgBoxOK("Ok", "There was an Error Sending the Email." & vbCrLf & ex.Message, "Error", False, False)
+                End Try
             End If
         End If
     End Sub
@@ -537,7 +546,7 @@ Partial Public Class frmInvoices
     ''' <summary>
     ''' The last RIGHT OUTER JOIN keeps rows from the s3ORDERINFO side. With the WHERE on
     ''' s3ORDERS.SYSID, an order that has no s3ORDERINFO row returns no record, and the text boxes
-    ''' keep whatever they showed before.
+    ''' are cleared.
     ''' </summary>
     Private Sub GetOrdInfo(ByVal myOrd As String)
         Dim myErr As String = ""
@@ -580,9 +589,19 @@ Partial Public Class frmInvoices
                 End If
                 cboxPayOpts.Text = FixNull(myRS.Fields("sPAYOPT").Value)
 
+            Else
+                txtCustName.Text = ""
+                txtCustRef.Text = ""
+                txtOrdNo.Text = ""
+                txtDefRange.Text = ""
+                txtDefCarcass.Text = ""
+                txtOrdDate.Text = ""
+                txtDelDate.Text = ""
+                cboxPayOpts.Text = ""
             End If
             myRS.Close()
         Catch ex As Exception
+            If myRS.State = ObjectStateEnum.adStateOpen Then myRS.Close()
             cMsgBoxOK("Ok", "There was an Error Retrieving the Order Information.", "Error", False, False)
         End Try
 
