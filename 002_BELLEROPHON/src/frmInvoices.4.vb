@@ -47,6 +47,7 @@ Partial Public Class frmInvoices
             End If
             rs.Close()
         Catch ex As Exception
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             cMsgBoxOK("Ok", "There was an Error Retrieving the Payments.", "Error")
         End Try
     End Sub
