@@ -138,7 +138,7 @@ Public Class frmLUMaint
             ' grid until Save the New Rows inserts them.
             If myKeyValue <> "" Then
                 Try
-                    If DataExists(myTableName, myUniqueField, e.Value.ToString) = False Then
+                    If myFieldName <> myUniqueField OrElse DataExists(myTableName, myUniqueField, e.Value.ToString) = False Then
                         Call UpdateData(myTableName, myFieldName, e.Value.ToString, myKeyField, GridViewTableDetails.GetRowCellValue(mySelRow, myKeyField))
                     Else
                         Call cMsgBoxOK("Ok", "The New Value was not saved as it already exists within the Table. Please check.", "Duplicate Data", False, False)
@@ -312,7 +312,11 @@ Public Class frmLUMaint
                                 Else
                                     myFieldName = Mid(GridViewTableDetails.Columns.Item(myCount).Name, 4, Len(GridViewTableDetails.Columns.Item(myCount).Name))
                                     myRFields = GridViewTableDetails.GetRowCellValue(myRowCount, myFieldName).ToString
-                                    myValues.Add(myRFields)
+                                    If myRFields = "" AndAlso GridViewTableDetails.Columns.Item(myCount).ColumnType IsNot GetType(String) Then
+                                        myValues.Add(Nothing)
+                                    Else
+                                        myValues.Add(myRFields)
+                                    End If
                                 End If
                                 If myCount = myUniqueFieldNo Then
                                     myUFieldValue = myRFields
@@ -372,7 +376,7 @@ Public Class frmLUMaint
             Dim myTableName As String = GridViewTables.GetRowCellValue(mySelRow, "Table Name").ToString
             Dim myKeyField As String = GridViewTables.GetRowCellValue(mySelRow, "Key Field").ToString
             mySelRow = GridViewTableDetails.FocusedRowHandle
-            Dim myKeyFieldValue As String = GridViewTableDetails.GetRowCellValue(mySelRow, myKeyField).ToString
+            Dim myKeyFieldValue As String = Convert.ToString(GridViewTableDetails.GetRowCellValue(mySelRow, myKeyField))
             ' A row with no key was never saved, so it is only removed from the grid.
             If myKeyFieldValue = "" Then
                 'not deleted so just remove the row from the display
@@ -381,6 +385,7 @@ Public Class frmLUMaint
 
                 If cMsgBox("Yes", "No", "Warning! Deleting data from a Lookup Table may have an adverse affect on the system if data has been assigned to it. Are you sure?", "Please Confirm", False, False) = 1 Then
                     DelData(myTableName, myKeyField, GridViewTableDetails.GetRowCellValue(mySelRow, myKeyField))
+                    Call GetTableDetails(myTableName)
                 End If
             End If
         End If
