@@ -84,8 +84,8 @@ Public Class frmLabels
 
     End Sub
     ''' <summary>
-    ''' When a query fails, the exception text is returned in place of a value. CLng callers then
-    ''' throw into GetItem's handler, and CStr callers would show that text.
+    ''' When a query fails, the exception is passed on to GetItem's handler, so no value is
+    ''' returned.
     ''' </summary>
     Private Function GetData(ByVal sTable As String, ByVal sField As String, ByVal sWhere As String) As Object
 
@@ -97,7 +97,7 @@ Public Class frmLabels
             cmd.CommandText = sSQL
             oResults = cmd.ExecuteScalar
         Catch ex As Exception
-            oResults = ex.ToString
+            Throw
         End Try
         Return oResults
 
@@ -194,6 +194,7 @@ Public Class frmLabels
 
         End Try
 
+        rs.Close()
         Dim g As Graphics = ppea.Graphics
         ' All positions are in millimetres. The barcode sits at 10,38, and the X/Y/Z columns are
         ' 15 mm apart (2, 17, 32).
@@ -214,6 +215,8 @@ Public Class frmLabels
         g.DrawString("Y: " & sY, fntBarcode, Brushes.Black, 17, 25)
         g.DrawString("Z: " & sZ, fntBarcode, Brushes.Black, 32, 25)
         g.DrawString("Handing: " & sHanding, fntBarcode, Brushes.Black, 2, 30)
+        fntBarcode.Dispose()
+        fntBarcode1.Dispose()
 
     End Sub
 
