@@ -71,7 +71,8 @@ Public Class frmLocations
     End Sub
     Private Sub gvLocs_CellValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvLocs.CellValueChanging
         If e.Column.Name <> "colTick" Then
-            gvLocs.OptionsBehavior.Editable = False
+            e.Column.OptionsColumn.AllowEdit = False
+            gvLocs.HideEditor()
         End If
         gvLocs.OptionsBehavior.Editable = True
     End Sub
@@ -140,6 +141,8 @@ Public Class frmLocations
         gSpooler.DrawString("Row: " & Me.tbRow.Text, lprintFont, System.Drawing.Brushes.Black, 2, 7)
         gSpooler.DrawString("Rack: " & Me.tbRack.Text, lprintFont, System.Drawing.Brushes.Black, 2, 12)
         gSpooler.DrawString("Bay: " & Me.tbBay.Text, lprintFont, System.Drawing.Brushes.Black, 2, 17)
+        lprintFont.Dispose()
+        lprintFont2.Dispose()
 
     End Sub
 
@@ -316,6 +319,7 @@ Public Class frmLocations
         Dim i As Integer = 0
         Dim bNotAllRemoved As Boolean = False
         Dim bDone As Boolean = False
+        Dim bErr As Boolean = False
         Dim sMessage As String = "No locations ticked."
         ' A location is only deleted when CheckLocAdded finds no stock-level row for it. The list
         ' is reloaded only after the loop, so row handles stay valid while deleting.
@@ -330,9 +334,10 @@ Public Class frmLocations
                         cmd.CommandText = sql
                         cmd.Connection = myDad.myOleConnection
                         Try
-                            bDone = True
                             cmd.ExecuteScalar()
+                            bDone = True
                         Catch ex As Exception
+                            bErr = True
                         End Try
                     Else
                         bNotAllRemoved = True
@@ -350,6 +355,9 @@ Public Class frmLocations
             ' wins.
             If bDone = True And bNotAllRemoved = True Then
                 sMessage = "Not all the locations were removed as some contain products."
+            End If
+            If bErr = True Then
+                sMessage = "1 or more errors occurred. Not all locations were removed."
             End If
             cMsgBoxOK("Ok", sMessage, "Information", False, False)
         End If
@@ -477,7 +485,7 @@ Public Class frmLocations
                     CheckDataOk = False
                     bError = True
                     sErr = "The to value cannot be blank."
-                    ctrl = tbBay
+                    ctrl = tbTo
                 End If
             End If
         End If
