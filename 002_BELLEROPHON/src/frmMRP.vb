@@ -75,9 +75,10 @@ Public Class frmMRP
             OleCmd.CommandText = strStringDisplay
 
             Try
-                ' A failed header insert is ignored; the loop still writes lines against newseed.
+                ' A failed header insert ends the run before any lines are written against newseed.
                 OleCmd.ExecuteScalar()
             Catch ex As System.Exception
+                Throw
             End Try
             ' OrderID holds the handing row with hCode 'U' and fills sHANDING, not the order link.
             OrderID = s3GBCode.GetID("SYSID", "s3ORDERHANDING", "hCode = 'U'", myDad).ToString
@@ -90,6 +91,7 @@ Public Class frmMRP
                 Try
                     OleCmd.ExecuteScalar()
                 Catch ex As System.Exception
+                    Throw
                 End Try
                 aRsStockLevels.MoveNext()
                 ' There is one step per record, so the bar ends exactly at Maximum.
@@ -101,6 +103,12 @@ Public Class frmMRP
             s3GBCode.cMsgBoxOK("OK", "MRP Order " + newseed.ToString + " is ready to be collated in P.O. Collation", "Successful MRP RUN", False, True)
             lbMRP.Text = "Complete"
         Catch ex As System.Exception
+            lbMRP.Text = "Failed"
+            s3GBCode.cMsgBoxOK("OK", ex.Message, "MRP RUN Failed", False, True)
+        Finally
+            If aRsStockLevels.State <> ObjectStateEnum.adStateClosed Then
+                aRsStockLevels.Close()
+            End If
         End Try
         Cursor.Current = Cursors.Default
     End Sub
