@@ -29,6 +29,7 @@ Partial Public Class frmMachineManagement
                 ' three appointments. Start 1 Mar 17:00 and End 2 Mar 08:00 give 15 hours, so days
                 ' = 0 and one appointment spans midnight.
                 days = nTimeSpan.Days
+                If days > 0 Then days = dtEnd.Date.Subtract(dtStart.Date).Days
                 If days = 0 Then 'date range equal to 1 day
                     Dim apt1 As DevExpress.XtraScheduler.Appointment
                     apt1 = DTSchedStore.CreateAppointment(DevExpress.XtraScheduler.AppointmentType.Normal)
@@ -51,10 +52,9 @@ Partial Public Class frmMachineManagement
                             apt1.Start = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "Start").ToString)
                             dtStart = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "Start").ToString)
                             dtEnd = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "sDAYEND").ToString)
-                            holidayName = dtStart.Date.ToString
-                            ' The first 10 characters must read as dd/MM/yyyy for the ParseExact
-                            ' below. Any other leading format throws, and the outer Catch then
-                            ' stops filling the calendar with only the appointments added so far.
+                            holidayName = dtStart.Date.ToString("dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                            ' The first 10 characters read as dd/MM/yyyy, whatever the culture, for
+                            ' the ParseExact below.
                             holidayName = holidayName.Substring(0, 10)
 
                             ' First day: from the row's Start to the sDAYEND time on the start
@@ -72,7 +72,7 @@ Partial Public Class frmMachineManagement
                             apt1.Subject = Trim(GVDownTime.GetRowCellValue(cnt, "Machine Name").ToString) + ": " + GVDownTime.GetRowCellValue(cnt, "Tag").ToString
                             dtStart = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "sDAYSTART").ToString)
                             dtEnd = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "End").ToString)
-                            holidayName = dtEnd.Date.ToString
+                            holidayName = dtEnd.Date.ToString("dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
                             holidayName = holidayName.Substring(0, 10)
 
                             ' Last day: from the sDAYSTART time on the end date to the row's End.
@@ -95,7 +95,7 @@ Partial Public Class frmMachineManagement
                             ' - 1) days lands on 2 Mar. Start + k below gives the same date, so
                             ' both ends fall on one day.
                             dtEnd = dtEnd.AddDays(-(days - k))
-                            holidayName = dtEnd.Date.ToString
+                            holidayName = dtEnd.Date.ToString("dd/MM/yyyy", System.Globalization.DateTimeFormatInfo.InvariantInfo)
                             holidayName = holidayName.Substring(0, 10)
 
                             holidayName = holidayName & " " & Format(dtStart.Hour, "00").ToString & ":" & _
@@ -108,9 +108,9 @@ Partial Public Class frmMachineManagement
                             dtStart = dtStart.AddDays(k)
 
                             dtEnd = Convert.ToDateTime(GVDownTime.GetRowCellValue(cnt, "sDAYEND").ToString)
-                            ' Formatted with an explicit pattern here, unlike the other days, so
+                            ' Formatted with an explicit pattern and the invariant culture, so
                             ' this part does not depend on the culture's date string.
-                            holidayName = Format(dtStart.Date, "dd/MM/yyyy HH:mm:ss")
+                            holidayName = dtStart.Date.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.DateTimeFormatInfo.InvariantInfo)
                             holidayName = holidayName.Substring(0, 10)
 
                             holidayName = holidayName & " " & Format(dtEnd.Hour, "00").ToString & ":" & _
@@ -291,9 +291,8 @@ Partial Public Class frmMachineManagement
                 GVGroup.SetRowCellValue(0, "sDEFAULTGROUP", True)
             ElseIf GVGroup.RowCount > 1 Then
                 For cnt As Short = 0 To GVGroup.RowCount - 1
-                    ' CBool on a null cell's text throws. The Catch then ends the check and sets
-                    ' no default.
-                    If CBool(GVGroup.GetRowCellValue(cnt, "sDEFAULTGROUP").ToString) Then
+                    ' A null cell counts as not default.
+                    If FixNullBool(GVGroup.GetRowCellValue(cnt, "sDEFAULTGROUP")) Then
                         DefaultSet = True
                     Else
 
@@ -341,7 +340,7 @@ Partial Public Class frmMachineManagement
         If cMsgBox("Ok", "Cancel", "Confirm Amendment?", "Confirmation", False, False) = 1 Then
             ' The alert limit is compared only with the Monday capacity, not with the other days
             ' or the weekly figure. Non-numeric text in either box throws here.
-            If alertCheck And System.Convert.ToInt64(Me.TxtALert.Text) > System.Convert.ToInt64(Me.txtMon.Text) Then
+            If CBool(Me.ChkUseAlert.EditValue) AndAlso System.Convert.ToInt64(Me.TxtALert.Text) > System.Convert.ToInt64(Me.txtMon.Text) Then
                 cMsgBoxOK("Ok", "Please ensure that the alert level is set below the capacity.", "Capacity", False, False)
             Else
                 MachineName = Me.TxtMachName.Text
@@ -417,7 +416,7 @@ Partial Public Class frmMachineManagement
         myOleDbCommand1 = New OleDb.OleDbCommand
         Dim sSQL3 As String = "UPDATE agMACHINEGROUPS "
         sSQL3 = sSQL3 & "   SET sDISPLAYTYPE = ? where sSYSMACHINEGROUPS = ?"
-        myOleDbCommand1.Parameters.AddWithValue("@sDISPLAYTYPE", Me.cbDispType.ToString)
+        myOleDbCommand1.Parameters.AddWithValue("@sDISPLAYTYPE", Me.cbDispType.Text)
         myOleDbCommand1.Parameters.AddWithValue("@sSYSMACHINEGROUPS", Me.GVGroup.GetRowCellValue(Me.GVGroup.FocusedRowHandle, "sSYSMACHINEGROUPS").ToString)
         myOleDbCommand1.Connection = mydad.myOleConnection
         myOleDbCommand1.CommandText = sSQL3
