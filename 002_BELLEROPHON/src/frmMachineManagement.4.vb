@@ -67,8 +67,8 @@ Partial Public Class frmMachineManagement
         mySQL = "INSERT INTO agMACHINEDOWNTIME ( sSTARTDATE, sENDDATE ,sREASON , sMACHINEID, sSYSDOWNTIME, sTYPE , sDAYSTART, sDAYEND )"
         ' Start and end are written as text with the month before the day, and the time is on a
         ' 24-hour clock.
-        mySQL = mySQL + "   VALUES ('" + Format(DTStart, "MM/dd/yyyy HH:mm:ss")
-        mySQL = mySQL + "','" + Format(DTEnd, "MM/dd/yyyy HH:mm:ss")
+        mySQL = mySQL + "   VALUES ('" + DTStart.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+        mySQL = mySQL + "','" + DTEnd.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
         mySQL = mySQL + "',?"
         mySQL = mySQL + ",'" + CStr(MachineID)
         mySQL = mySQL + "','" + CStr(MachDownTimeID)
@@ -94,10 +94,10 @@ Partial Public Class frmMachineManagement
         ' one.
         myCMD.Parameters.AddWithValue("?", Reason)
         Try
-            ' If the insert fails, the error is swallowed and the grid is reloaded anyway, so the
-            ' user gets no message.
+            ' If the insert fails, the user is shown a message and the grid is reloaded anyway.
             myCMD.ExecuteScalar()
         Catch ex As Exception
+            s3GBCode.cMsgBoxOK("Ok", "The downtime record could not be saved." + Environment.NewLine + ex.Message, "Updown / Downtime", False, False)
         End Try
         PopDownTime()
 
@@ -159,6 +159,9 @@ Partial Public Class frmMachineManagement
 
     Private Sub BtnEditDT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEditDT.Click
 
+        If GVDownTime.GetFocusedRowCellValue("sSYSDOWNTIME") Is Nothing Then
+            Exit Sub
+        End If
         MachDownTimeID = CInt((GVDownTime.GetFocusedRowCellValue("sSYSDOWNTIME")).ToString)
         DTStart = DTStartDate.DateTime
         DTEnd = DTEndDate.DateTime
@@ -191,8 +194,8 @@ Partial Public Class frmMachineManagement
         MachineID = (GVMachines.GetFocusedRowCellValue("sSYSMACHINES")).ToString
 
         mySQL = "UPDATE agMACHINEDOWNTIME "
-        mySQL = mySQL + "   SET sSTARTDATE = '" + Format(DTStart, "MM/dd/yyyy HH:mm:ss")
-        mySQL = mySQL + "' , sENDDATE = '" + Format(DTEnd, "MM/dd/yyyy HH:mm:ss")
+        mySQL = mySQL + "   SET sSTARTDATE = '" + DTStart.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+        mySQL = mySQL + "' , sENDDATE = '" + DTEnd.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
         mySQL = mySQL + "' , sREASON = ?"
 
         ' If the combo holds neither value, sTYPE is left out of the SET list and keeps its stored
