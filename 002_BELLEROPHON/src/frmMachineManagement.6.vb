@@ -73,6 +73,8 @@ Partial Public Class frmMachineManagement
             End With
         Catch ex As Exception
 
+        Finally
+            If MyRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then MyRecordset.Close()
         End Try
     End Sub
 
@@ -146,6 +148,8 @@ Partial Public Class frmMachineManagement
             Try
                 iChkUpdateCap = CInt(newcom.ExecuteScalar())
             Catch ex As Exception
+                cMsgBoxOK("OK", ex.Message, "Error", False, False)
+                Exit Sub
 
             End Try
 
