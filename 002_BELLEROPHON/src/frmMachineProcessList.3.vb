@@ -34,6 +34,7 @@ Partial Public Class frmMachineProcessList
                 MyPointer.MoveNext()
             Loop
         End If
+        MyPointer.Close()
 
         Me.SawToSendDropDown.SelectedIndex = 0
     End Sub
@@ -72,6 +73,7 @@ Partial Public Class frmMachineProcessList
                 MyPointer.MoveNext()
             Loop
         End If
+        MyPointer.Close()
 
         ' Selecting index 0 raises SelectedIndexChanged, which loads the plan and cut list for the
         ' first machine.
@@ -245,11 +247,14 @@ Partial Public Class frmMachineProcessList
                     End If
                     MyTempPointer.MoveNext()
                 Loop
-                ' An exception on any row skips the remaining rows and this line, so tbplantot
-                ' keeps its earlier value.
+                ' An exception on any row skips the remaining rows and this line. The Catch then
+                ' shows the error and the total of the rows loaded so far.
                 tbplantot.Text = k.ToString
             Catch ex As Exception
+                tbplantot.Text = k.ToString
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
+            If MyTempPointer.State <> ADODB.ObjectStateEnum.adStateClosed Then MyTempPointer.Close()
             loadin = False
         End If
     End Sub
@@ -376,7 +381,7 @@ Partial Public Class frmMachineProcessList
         ' Close the recordet
         m_ADODBRS.Close()
         ' Selecting the first type flows through cbMatType and cbMatSys to RefreshCutList.
-        Me.cbmattype.SelectedIndex = 0
+        If Me.cbmattype.Properties.Items.Count > 0 Then Me.cbmattype.SelectedIndex = 0
     End Sub
 
     Private Sub cbMatType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbmattype.SelectedIndexChanged
@@ -480,6 +485,7 @@ Partial Public Class frmMachineProcessList
                 myResult += OtherSQL
             End If
 
+            If myResult = "(" Then myResult += "1=0"
             myResult += ")"
         Else
             myResult = "(1=1)"
