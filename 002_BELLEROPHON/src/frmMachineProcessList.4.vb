@@ -85,7 +85,7 @@ Partial Public Class frmMachineProcessList
         Dim sql As String
         ' Only the saw's rows with CUTSTATUS below 3 are summed, one row per colour. Val turns
         ' non-numeric text into 0, so the SAW value in the text is always a number.
-        sql = "SELECT SUM (QTY) as QTY, SUM ((sx*sy*QTY)* 0.000001) as AREA, Colour " & _
+        sql = "SELECT SUM (QTY) as QTY, SUM ((sx*sy*QTY)* 1.0) as AREA, Colour " & _
                  "FROM s3SAWLIST l INNER JOIN s3STOCKSTRUCTURE s ON l.PART=s.sSTOCKID " & _
                  "WHERE (SAW = " & CLng(Val(HiddenPlanForSawList.Text)).ToString & " And CUTSTATUS < 3) " & _
                  "GROUP BY COLOUR"
@@ -133,6 +133,8 @@ Partial Public Class frmMachineProcessList
                 RS.MoveNext()
             Loop
         Catch ex As Exception
+        Finally
+            If RS.State = ADODB.ObjectStateEnum.adStateOpen Then RS.Close()
         End Try
         'End of colour sort
         tbGT1.Text = tot1.ToString
