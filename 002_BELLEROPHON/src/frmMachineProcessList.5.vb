@@ -53,21 +53,27 @@ Partial Public Class frmMachineProcessList
             me2SQL = me2SQL & "      s3COLOURS ON s3ORDERBOM.COLORID = s3COLOURS.SYSID ON s3STOCKSTRUCTURE.sSTOCKID = s3ORDERBOM.PARTID"
             me2SQL = me2SQL & "  Where " & SQLtypes("PRODUCT", False)
 
+            Dim rsLocal As New ADODB.Recordset
             Try
-                Dim rsLocal As New ADODB.Recordset
                 rsLocal.ActiveConnection = myDad.myConnection
                 rsLocal.Open(me2SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
-                rsLocal.MoveFirst()
+                If Not rsLocal.EOF Then rsLocal.MoveFirst()
                 While Not rsLocal.EOF
                     myQT = myQT & " ORDERID = '" & Replace(rsLocal.Fields("ORDERID").Value.ToString, "'", "''") & "' "
                     myQT = myQT & " OR "
                     rsLocal.MoveNext()
                 End While
                 rsLocal.Close()
-                myQT = myQT.Remove(myQT.Length - 3, 3)
+                If myQT.Trim = "" Then
+                    myQT = " 1=0 "
+                Else
+                    myQT = myQT.Remove(myQT.Length - 3, 3)
+                End If
             Catch ex As Exception
                 myQT = " 1=1 "
+            Finally
+                If rsLocal.State = ObjectStateEnum.adStateOpen Then rsLocal.Close()
             End Try
 
             Dim me2sTR As String
@@ -241,7 +247,7 @@ Partial Public Class frmMachineProcessList
                 sSQL = sSQL & "WHERE "
                 sSQL = sSQL & SQLtypes("PART", False) & " AND "
                 sSQL = sSQL & " (((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & s3GBCode.cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & s3GBCode.cnstLIVEORDER & ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ") AND (s3ORDERTYPE.sLEVEL3=" & sORDTYPE & ") "
-                sSQL = sSQL & ")     GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
+                sSQL = sSQL & ")     GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
                 sSQL = sSQL & "      s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID, "
                 sSQL = sSQL & "      s3RANGES.rRANGENAME, s3RANGES.SYSID, s3ORDERINFO.sORDERID "
                 sSQL = sSQL & "      HAVING "
@@ -277,7 +283,7 @@ Partial Public Class frmMachineProcessList
                 sSQL = sSQL & " WHERE "
                 sSQL = sSQL & SQLtypes("PART", False) & " AND "
                 sSQL = sSQL & "(((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & s3GBCode.cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & s3GBCode.cnstLIVEORDER & ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ")) "
-                sSQL = sSQL & " GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
+                sSQL = sSQL & " GROUP BY s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
                 sSQL = sSQL & " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID"
                 sSQL = sSQL & " HAVING "
                 sSQL = sSQL & " "
