@@ -27,7 +27,7 @@ Partial Public Class frmMachineProcessList
                 sSQL = sSQL & " WHERE (((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & cnstLIVEORDER & ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ") AND (s3ORDERTYPE.sLEVEL3=" & sORDTYPE & ")) "
 
                 sSQL = sSQL & " GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
-                sSQL = sSQL & " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID,  "
+                sSQL = sSQL & " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID  "
                 sSQL = sSQL & "  "
                 sSQL = sSQL & " HAVING "
                 sSQL = sSQL & " "
@@ -83,7 +83,7 @@ Partial Public Class frmMachineProcessList
                 sSQL = sSQL & " s3ORDERINFO ON s3ORDERBOM.ORDERID = s3ORDERINFO.sORDERID  "
                 sSQL = sSQL & " WHERE (((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & cnstLIVEORDER & ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ")) "
 
-                sSQL = sSQL & " GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
+                sSQL = sSQL & " GROUP BY s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
                 sSQL = sSQL & " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID"
                 sSQL = sSQL & " HAVING "
                 sSQL = sSQL & " "
@@ -205,6 +205,7 @@ Partial Public Class frmMachineProcessList
             Dim COL As String
             Dim myid As String
             Dim myid2 As String
+            Dim failedRows As New System.Collections.Generic.List(Of Long)
 
             For RECO = 0 To GVcutlist.RowCount - 1
 
@@ -234,6 +235,7 @@ Partial Public Class frmMachineProcessList
                     Try
                         mycBomCommand.ExecuteScalar()
                     Catch ex As Exception
+                        failedRows.Add(RECO)
                         Try
                             COL = GetText("sOURCODE", "s3STOCKDESCRIPTION", "sSTOCKID=" & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString, myDad)
                             myid = GetText("cNAME", "s3COLOURS", "SYSID=" & GVcutlist.GetRowCellValue(RECO, "COLORID").ToString, myDad)
@@ -265,6 +267,7 @@ Partial Public Class frmMachineProcessList
                     Try
                         mycBomCommand.ExecuteScalar()
                     Catch ex As Exception
+                        failedRows.Add(RECO)
                         Try
                             COL = GetText("sOURCODE", "s3STOCKDESCRIPTION", "sSTOCKID=" & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString, myDad)
                             myid = GetText("cNAME", "s3COLOURS", "SYSID=" & GVcutlist.GetRowCellValue(RECO, "COLORID").ToString, myDad)
@@ -279,6 +282,7 @@ Partial Public Class frmMachineProcessList
             Next RECO
 
             For RECO = 0 To GVcutlist.RowCount - 1
+                If failedRows.Contains(RECO) Then Continue For
 
                 myid = GVcutlist.GetRowCellValue(RECO, "COLORID").ToString
                 myid2 = GVcutlist.GetRowCellValue(RECO, "COLORID").ToString
@@ -287,7 +291,7 @@ Partial Public Class frmMachineProcessList
                     myid = "-1"
                 End If
 
-                SQLO = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & BATCHNO.ToString & "," & GVcutlist.GetRowCellValue(RECO, "QTY").ToString & ",0 FROM s3ORDERBOM WHERE COLORID=" & myid & " AND PARTID=" & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString
+                SQLO = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & BATCHNO.ToString & "," & GVcutlist.GetRowCellValue(RECO, "QTY").ToString & ",0 FROM s3ORDERBOM WHERE " & If(cbbatchall.Checked, "", "COLORID=" & myid & " AND ") & "PARTID=" & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString
                 mycBomCommand.CommandText = SQLO
                 Try
                     mycBomCommand.ExecuteScalar()
@@ -319,7 +323,7 @@ Partial Public Class frmMachineProcessList
                     Try
                         mycBomCommand.ExecuteScalar()
                     Catch ex3 As Exception
-
+                        cMsgBoxOK("Ok", "Error Deleting ORDER BOM data.", "Error", False, False)
                     End Try
 
                 Else
@@ -329,7 +333,7 @@ Partial Public Class frmMachineProcessList
                     Try
                         mycBomCommand.ExecuteScalar()
                     Catch ex3 As Exception
-
+                        cMsgBoxOK("Ok", "Error Deleting ORDER BOM data.", "Error", False, False)
                     End Try
                 End If
 
