@@ -23,6 +23,7 @@ Partial Public Class frmMachineProcessList
             cmd.Connection = myDad.myOleConnection
             Dim ii As Long = 0
             Dim insertsql As String
+            Dim failedRows As New System.Collections.Generic.List(Of Long)
             ' All saw inserts are tried before any missing row is deleted. The second pass reads
             ' the same CHECK cells again, so the grid must not be refreshed between the two
             ' passes.
@@ -51,14 +52,15 @@ Partial Public Class frmMachineProcessList
                     cmd.Parameters.AddWithValue("BATCHSEQ", seed)
                     cmd.Parameters.AddWithValue("RANGEID", GVmissing.GetRowCellValue(ii, "RANGEID"))
                     Try
-                        ' Insert errors are swallowed, so the loop goes on to the next ticked row.
+                        ' A failed insert is noted so that its missing row is kept, and the loop goes on to the next ticked row.
                         cmd.ExecuteScalar()
                     Catch ex As Exception
+                        failedRows.Add(ii)
                     End Try
                 End If
             Next
             For ii = 0 To GVmissing.RowCount - 1
-                If GVmissing.GetRowCellValue(ii, "CHECK") = True Then
+                If GVmissing.GetRowCellValue(ii, "CHECK") = True AndAlso Not failedRows.Contains(ii) Then
                     ' This deletes every missing row with this colour and part, not only the
                     ' quantity that was ticked.
                     insertsql = "DELETE FROM s3ORDERMISSING WHERE COLORID=? AND PARTID=?"
