@@ -90,6 +90,7 @@ Partial Public Class frmMachineProcessList
         btnExplodeOrders.Enabled = False
         Dim BOMselstr As String = ""
         Dim myQ As New OleDb.OleDbCommand
+        Dim doneOrders As New System.Collections.Generic.List(Of String)
         pb1.EditValue = 0
         ' The progress maximum is the number of selected rows, and the bar advances once for each
         ' selected row exploded.
@@ -97,13 +98,18 @@ Partial Public Class frmMachineProcessList
         myQ.Connection = myDad.myOleConnection
         If GVorders.RowCount = 0 Then
             cMsgBoxOK("OK", "No orders to explode", "Explode", False, True)
-            btnExplodeOrders.Enabled = False
+            Windows.Forms.Cursor.Current = Cursors.Default
+            Timer1.Enabled = True
+            btnExplodeOrders.Enabled = True
             Exit Sub
         End If
         For i As Long = 0 To GVorders.RowCount - 1
             If GVorders.IsRowSelected(i) Then
                 ExplodeOrder(i)
-                CheckMultiOrder(GVorders.GetRowCellValue(i, "Order No").ToString)
+                If Not doneOrders.Contains(GVorders.GetRowCellValue(i, "Order No").ToString) Then
+                    doneOrders.Add(GVorders.GetRowCellValue(i, "Order No").ToString)
+                    CheckMultiOrder(GVorders.GetRowCellValue(i, "Order No").ToString)
+                End If
                 Try
                     pb1.EditValue += 1
                 Catch ex As Exception
@@ -394,8 +400,8 @@ Partial Public Class frmMachineProcessList
         If islotnum >= 7 Then
             ' ReDim Preserve keeps the earlier entries. The arrays are indexed by slot number, so
             ' they grow to the highest extra slot added; slots below 7 are never written here.
-            ReDim Preserve arrACT(islotnum)
-            ReDim Preserve arrM2(islotnum)
+            If arrACT Is Nothing OrElse islotnum > UBound(arrACT) Then ReDim Preserve arrACT(islotnum)
+            If arrM2 Is Nothing OrElse islotnum > UBound(arrM2) Then ReDim Preserve arrM2(islotnum)
             arrACT(islotnum).OBJNAME = tb2.Name
             arrACT(islotnum).TOT = 0
             arrM2(islotnum).OBJNAME = tb3.Name
