@@ -26,8 +26,8 @@ Partial Public Class frmMachines
     Public Sub formstart()
         rTime.Start()
 
+        Dim rs As Recordset = Nothing
         Try
-            Dim rs As Recordset
             Dim query As String
             Dim i As Integer
 
@@ -39,8 +39,8 @@ Partial Public Class frmMachines
             ' A keyset cursor is opened so RecordCount below gives the real row count.
             rs.Open(query, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
 
-            ' With no rows MoveFirst raises, and the Catch then skips all the remaining setup.
-            rs.MoveFirst()
+            ' With no rows MoveFirst would raise, so it is only called when rows exist.
+            If Not (rs.BOF And rs.EOF) Then rs.MoveFirst()
             Do While Not rs.EOF
                 ' One pass of the For reads every row, leaving EOF true, so the Do runs once.
                 For i = 0 To rs.RecordCount - 1
@@ -61,7 +61,7 @@ Partial Public Class frmMachines
             loadMachines()
 
             ' Reads the hidden list's text, so it must run after loadMachines.
-            Saw = CLng(hiddenMachineList.Text)
+            If hiddenMachineList.Text <> "" Then Saw = CLng(hiddenMachineList.Text)
 
             StatusLbl.Text = "Please select a machine... "
 
@@ -79,7 +79,9 @@ Partial Public Class frmMachines
             ProcessTimer.Location = New Point(Me.Width - ProcessTimer.Width - 5, 5)
 
         Catch ex As Exception
-
+            cMsgBoxOK("OK", ex.Message, "Error", False, False)
+        Finally
+            If rs IsNot Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
 
     End Sub
