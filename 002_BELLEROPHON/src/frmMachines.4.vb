@@ -34,10 +34,10 @@ Partial Public Class frmMachines
         ' Whichever branch runs, the grid and list have already been emptied above. An unknown
         ' type therefore leaves the screen blank.
         If globGroupdispType = "Colour" Then
-            ' Key layout is name, '..', batch sequence, material, edged X, ' x ', edged Y, Z, then
-            ' the four edge flags. Only the one ' x ' separates fields. For example "Oak", 2,
-            ' "MDF", 606, 403, 18 gives "Oak..2MDF606 x 40318" plus the flags.
-            strSqlGroup = "SELECT  cNAME +'..' + CAST(BATCHSEQ as VARCHAR)+ s3MATERIALTYPE.sDESCRIPTION + "
+            ' Key layout is name, '..', missing flag, '..', batch number, '..', batch sequence,
+            ' material, edged X, ' x ', edged Y, ' x ', Z, then the four edge flags. For example
+            ' "Oak", 0, 7, 2, "MDF", 606, 403, 18 gives "Oak..0..7..2MDF606 x 403 x 18" plus the flags.
+            strSqlGroup = "SELECT  isnull(cNAME,'') +'..' + isnull(CAST(MISSING AS VARCHAR),'') + '..' + isnull(CAST(BATCHNO AS VARCHAR),'') + '..' + CAST(BATCHSEQ as VARCHAR)+ s3MATERIALTYPE.sDESCRIPTION + "
             ' Each edged side adds 3 to the size. For example, sX 600 becomes 606 with EDGE1 and
             ' EDGE3 both 'True', and 603 with only one of them. If either flag is NULL, neither
             ' WHEN matches and the raw size is used.
@@ -47,7 +47,7 @@ Partial Public Class frmMachines
             strSqlGroup &= " + ' x ' + CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 6) "
             strSqlGroup &= "   WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'False') OR"
             strSqlGroup &= "   (s3STOCKSTRUCTURE.sEDGE2 = 'False' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 3) ELSE s3STOCKSTRUCTURE.sY END AS VARCHAR) + "
-            strSqlGroup &= " CAST(sZ AS VARCHAR) +"
+            strSqlGroup &= " ' x ' + CAST(sZ AS VARCHAR) +"
 
             ' The edge flags are in the key, so equal sizes with different edging form separate
             ' groups.
@@ -56,9 +56,9 @@ Partial Public Class frmMachines
             strSqlGroup &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE3,0) AS VARCHAR) + "
             strSqlGroup &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE4,0) AS VARCHAR)  "
 
-            ' With SQL Server's default null concatenation, a missing colour, material or
-            ' structure row makes the whole key NULL. Every key field must also be in the GROUP
-            ' BY, or the SQL fails.
+            ' With SQL Server's default null concatenation, a missing material or structure row
+            ' makes the whole key NULL; a missing colour (a batch of all colours) gives an empty
+            ' name. Every key field must also be in the GROUP BY, or the SQL fails.
             strSqlGroup &= " as [GROUP1], cNAME as [Colour],s3MATERIALTYPE.sDESCRIPTION as [Material] , " & _
                             "  CASE WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' and s3STOCKSTRUCTURE.sEDGE3= 'True') THEN (s3STOCKSTRUCTURE.sX + 6) " & _
                             "WHEN(s3STOCKSTRUCTURE.sEDGE1 = 'True' and s3STOCKSTRUCTURE.sEDGE3= 'False') or (s3STOCKSTRUCTURE.sEDGE1 = 'False'  and s3STOCKSTRUCTURE.sEDGE3= 'True') THEN (s3STOCKSTRUCTURE.sX + 3)  ELSE s3STOCKSTRUCTURE.sX END as X , " & _
@@ -87,14 +87,14 @@ Partial Public Class frmMachines
 
             ' This key must be built exactly as GROUP1 above. A detail row whose key has no
             ' matching group row makes the relation fail to add.
-            strSqlDetail = "SELECT  cNAME+'..' + CAST(BATCHSEQ as VARCHAR) + s3MATERIALTYPE.sDESCRIPTION +"
+            strSqlDetail = "SELECT  isnull(cNAME,'')+'..' + isnull(CAST(s3SAWLIST.MISSING AS VARCHAR),'') + '..' + isnull(CAST(s3SAWLIST.BATCHNO AS VARCHAR),'') + '..' + CAST(BATCHSEQ as VARCHAR) + s3MATERIALTYPE.sDESCRIPTION +"
             strSqlDetail &= " CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 6) "
             strSqlDetail &= "    WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'False') OR"
             strSqlDetail &= "  (s3STOCKSTRUCTURE.sEDGE1 = 'False' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 3) ELSE s3STOCKSTRUCTURE.sX END AS VARCHAR)"
             strSqlDetail &= " + ' x ' + CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 6) "
             strSqlDetail &= "   WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'False') OR"
             strSqlDetail &= "   (s3STOCKSTRUCTURE.sEDGE2 = 'False' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 3) ELSE s3STOCKSTRUCTURE.sY END AS VARCHAR) + "
-            strSqlDetail &= " CAST(sZ AS VARCHAR) +"
+            strSqlDetail &= " ' x ' + CAST(sZ AS VARCHAR) +"
 
             strSqlDetail &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE1,0) AS VARCHAR) + "
             strSqlDetail &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE2,0) AS VARCHAR) + "
@@ -152,14 +152,14 @@ Partial Public Class frmMachines
         ElseIf globGroupdispType = "Range" Then
             ' Here the range name heads the key, so the same part in two ranges forms two groups.
             ' The GROUP BY must still contain every key field.
-            strSqlGroup = "SELECT  s3RANGES.rRANGENAME as 'Range', s3RANGES.rRANGENAME+'..'+cNAME +'..' + CAST(BATCHSEQ as VARCHAR)+ s3MATERIALTYPE.sDESCRIPTION + "
+            strSqlGroup = "SELECT  s3RANGES.rRANGENAME as 'Range', isnull(s3RANGES.rRANGENAME,'')+'..'+isnull(cNAME,'') +'..' + isnull(CAST(s3SAWLIST.MISSING AS VARCHAR),'') + '..' + isnull(CAST(s3SAWLIST.BATCHNO AS VARCHAR),'') + '..' + CAST(BATCHSEQ as VARCHAR)+ s3MATERIALTYPE.sDESCRIPTION + "
             strSqlGroup &= " CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 6) "
             strSqlGroup &= "    WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'False') OR"
             strSqlGroup &= "  (s3STOCKSTRUCTURE.sEDGE1 = 'False' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 3) ELSE s3STOCKSTRUCTURE.sX END AS VARCHAR)"
             strSqlGroup &= " + ' x ' + CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 6) "
             strSqlGroup &= "   WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'False') OR"
             strSqlGroup &= "   (s3STOCKSTRUCTURE.sEDGE2 = 'False' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 3) ELSE s3STOCKSTRUCTURE.sY END AS VARCHAR) + "
-            strSqlGroup &= " CAST(sZ AS VARCHAR) +"
+            strSqlGroup &= " ' x ' + CAST(sZ AS VARCHAR) +"
 
             strSqlGroup &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE1,0) AS VARCHAR) + "
             strSqlGroup &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE2,0) AS VARCHAR) + "
@@ -172,8 +172,8 @@ Partial Public Class frmMachines
                             "CASE WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' and s3STOCKSTRUCTURE.sEDGE4= 'True') THEN (s3STOCKSTRUCTURE.sY + 6)  " & _
                             "  WHEN(s3STOCKSTRUCTURE.sEDGE2 = 'True' and s3STOCKSTRUCTURE.sEDGE4= 'False') or (s3STOCKSTRUCTURE.sEDGE2 = 'False'  and s3STOCKSTRUCTURE.sEDGE4= 'True') THEN (s3STOCKSTRUCTURE.sY + 3)  ELSE s3STOCKSTRUCTURE.sY END as Y , " & _
                             "sZ as [Z], sum(s3SAWLIST.QTY) as [QTY],cCOLOR, MISSING , BATCHNO as Batch,  s3STOCKSTRUCTURE.sEDGE1,  s3STOCKSTRUCTURE.sEDGE2, s3STOCKSTRUCTURE.sEDGE3, s3STOCKSTRUCTURE.sEDGE4 "
-            ' The right join keeps saw-list rows with no range. Their range name is NULL, and so
-            ' is their key.
+            ' The right join keeps saw-list rows with no range. Their range name is NULL, and an
+            ' empty name stands in for it in the key.
             strSqlGroup &= " FROM   s3RANGES RIGHT OUTER JOIN"
             strSqlGroup &= "   s3SAWLIST ON s3RANGES.SYSID = s3SAWLIST.RANGEID LEFT OUTER JOIN"
             strSqlGroup &= " s3COLOURS ON s3SAWLIST.COLOUR = s3COLOURS.SYSID LEFT OUTER JOIN"
@@ -192,14 +192,14 @@ Partial Public Class frmMachines
             If gbSORT = "Y" Then strSqlGroup &= " s3STOCKSTRUCTURE.sY DESC, s3STOCKSTRUCTURE.sX DESC , s3STOCKSTRUCTURE.sZ DESC"
             If gbSORT = "Z" Then strSqlGroup &= " s3STOCKSTRUCTURE.sZ DESC, s3STOCKSTRUCTURE.sY DESC , s3STOCKSTRUCTURE.sX DESC"
 
-            strSqlDetail = "SELECT s3RANGES.rRANGENAME as 'Range' ,   s3RANGES.rRANGENAME+'..'+cNAME+'..' + CAST(BATCHSEQ as VARCHAR) + s3MATERIALTYPE.sDESCRIPTION +"
+            strSqlDetail = "SELECT s3RANGES.rRANGENAME as 'Range' ,   isnull(s3RANGES.rRANGENAME,'')+'..'+isnull(cNAME,'')+'..' + isnull(CAST(s3SAWLIST.MISSING AS VARCHAR),'') + '..' + isnull(CAST(s3SAWLIST.BATCHNO AS VARCHAR),'') + '..' + CAST(BATCHSEQ as VARCHAR) + s3MATERIALTYPE.sDESCRIPTION +"
             strSqlDetail &= " CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 6) "
             strSqlDetail &= "    WHEN (s3STOCKSTRUCTURE.sEDGE1 = 'True' AND s3STOCKSTRUCTURE.sEDGE3 = 'False') OR"
             strSqlDetail &= "  (s3STOCKSTRUCTURE.sEDGE1 = 'False' AND s3STOCKSTRUCTURE.sEDGE3 = 'True') THEN (s3STOCKSTRUCTURE.sX + 3) ELSE s3STOCKSTRUCTURE.sX END AS VARCHAR)"
             strSqlDetail &= " + ' x ' + CAST(CASE WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 6) "
             strSqlDetail &= "   WHEN (s3STOCKSTRUCTURE.sEDGE2 = 'True' AND s3STOCKSTRUCTURE.sEDGE4 = 'False') OR"
             strSqlDetail &= "   (s3STOCKSTRUCTURE.sEDGE2 = 'False' AND s3STOCKSTRUCTURE.sEDGE4 = 'True') THEN (s3STOCKSTRUCTURE.sY + 3) ELSE s3STOCKSTRUCTURE.sY END AS VARCHAR) + "
-            strSqlDetail &= " CAST(sZ AS VARCHAR) +"
+            strSqlDetail &= " ' x ' + CAST(sZ AS VARCHAR) +"
 
             strSqlDetail &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE1,0) AS VARCHAR) + "
             strSqlDetail &= " CAST(isnull(s3STOCKSTRUCTURE.sEDGE2,0) AS VARCHAR) + "
@@ -262,11 +262,11 @@ Partial Public Class frmMachines
         Dim dd As New System.Data.OleDb.OleDbDataAdapter(strSqlDetail, myDad.myOleConnection)
 
         ' OleDb binds ? markers by position, not by name. The date must be added before the saw in
-        ' both commands. The date goes as month-first text, so lbDate.Tag must hold a date the
-        ' server reads that way.
-        da.SelectCommand.Parameters.AddWithValue("@CUTDATE", Format(lbDate.Tag, "MM/dd/yyyy"))
+        ' both commands. The date goes as yyyyMMdd text, which the server reads the same under
+        ' any date language.
+        da.SelectCommand.Parameters.AddWithValue("@CUTDATE", Format(lbDate.Tag, "yyyyMMdd"))
         da.SelectCommand.Parameters.AddWithValue("@SAW", Saw)
-        dd.SelectCommand.Parameters.AddWithValue("@CUTDATE", Format(lbDate.Tag, "MM/dd/yyyy"))
+        dd.SelectCommand.Parameters.AddWithValue("@CUTDATE", Format(lbDate.Tag, "yyyyMMdd"))
         dd.SelectCommand.Parameters.AddWithValue("@SAW", Saw)
 
         ' Added before Fill, so the tick column comes first in the grid. Its default means every
