@@ -41,7 +41,7 @@ Partial Public Class frmMachines
             sSQLcommand = "SELECT s3SAWLIST.BATCHNO,s3SAWLIST.MISSING,s3SAWLIST.BATCHSEQ,s3COLOURS.SYSID as mCOL,s3COLOURS.cCOLOR, s3SAWLIST.SYSID as mSYSID,s3SAWLIST.CUTstatus,s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE,s3STOCKDESCRIPTION.sSTOCKID, s3MATERIALTYPE.sDESCRIPTION, s3SAWLIST.QTY AS QTY, s3STOCKSTRUCTURE.sX,  s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ,s3STOCKSTRUCTURE.sEDGE1,s3STOCKSTRUCTURE.sEDGE2,s3STOCKSTRUCTURE.sEDGE3,s3STOCKSTRUCTURE.sEDGE4 FROM" & _
             " s3COLOURS RIGHT OUTER JOIN s3SAWLIST ON s3COLOURS.SYSID = s3SAWLIST.COLOUR LEFT OUTER JOIN " & _
           " s3STOCKSTRUCTURE INNER JOIN s3STOCKDESCRIPTION ON s3STOCKSTRUCTURE.sSTOCKID = s3STOCKDESCRIPTION.sSTOCKID LEFT OUTER JOIN s3MATERIALTYPE ON " & _
-            "s3STOCKSTRUCTURE.sMATERIALTYPE = s3MATERIALTYPE.SYSID ON s3SAWLIST.PART = s3STOCKDESCRIPTION.sSTOCKID WHERE ((s3SAWLIST.CUTDATE='" & Format(lbDate.Tag, "MM/dd/yyyy") & "')OR (s3SAWLIST.CUTDATE is null)) AND " & _
+            "s3STOCKSTRUCTURE.sMATERIALTYPE = s3MATERIALTYPE.SYSID ON s3SAWLIST.PART = s3STOCKDESCRIPTION.sSTOCKID WHERE ((s3SAWLIST.CUTDATE='" & Format(lbDate.Tag, "yyyyMMdd") & "')OR (s3SAWLIST.CUTDATE is null)) AND " & _
              " s3SAWLIST.SAW=" & Saw.ToString & "  AND (s3SAWLIST.CUTstatus = 3) ORDER BY MISSING Desc, s3SAWLIST.BATCHSEQ, s3materialtype.sysid ,s3COLOURS.SYSID,"
 
         Else
@@ -49,7 +49,7 @@ Partial Public Class frmMachines
                 sSQLcommand = "SELECT s3RANGES.rRANGENAME as 'Range' , s3SAWLIST.BATCHNO,s3SAWLIST.MISSING,s3SAWLIST.BATCHSEQ,s3COLOURS.SYSID as mCOL,s3COLOURS.cCOLOR, s3SAWLIST.SYSID as mSYSID,s3SAWLIST.CUTstatus,s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE,s3STOCKDESCRIPTION.sSTOCKID, s3MATERIALTYPE.sDESCRIPTION, s3SAWLIST.QTY AS QTY, s3STOCKSTRUCTURE.sX,  s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ,s3STOCKSTRUCTURE.sEDGE1,s3STOCKSTRUCTURE.sEDGE2,s3STOCKSTRUCTURE.sEDGE3,s3STOCKSTRUCTURE.sEDGE4 FROM" & _
                 "  s3RANGES RIGHT OUTER JOIN s3SAWLIST ON s3RANGES.SYSID = s3SAWLIST.RANGEID LEFT OUTER JOIN s3COLOURS ON s3SAWLIST.COLOUR = s3COLOURS.SYSID LEFT OUTER JOIN " & _
               "s3STOCKSTRUCTURE INNER JOIN s3STOCKDESCRIPTION ON s3STOCKSTRUCTURE.sSTOCKID = s3STOCKDESCRIPTION.sSTOCKID LEFT OUTER JOIN s3MATERIALTYPE ON " & _
-                "s3STOCKSTRUCTURE.sMATERIALTYPE = s3MATERIALTYPE.SYSID ON s3SAWLIST.PART = s3STOCKDESCRIPTION.sSTOCKID WHERE ((s3SAWLIST.CUTDATE='" & Format(lbDate.Tag, "MM/dd/yyyy") & "')OR (s3SAWLIST.CUTDATE is null)) AND " & _
+                "s3STOCKSTRUCTURE.sMATERIALTYPE = s3MATERIALTYPE.SYSID ON s3SAWLIST.PART = s3STOCKDESCRIPTION.sSTOCKID WHERE ((s3SAWLIST.CUTDATE='" & Format(lbDate.Tag, "yyyyMMdd") & "')OR (s3SAWLIST.CUTDATE is null)) AND " & _
                  " s3SAWLIST.SAW=" & Saw.ToString & "  AND (s3SAWLIST.CUTstatus = 3) ORDER BY MISSING Desc, s3SAWLIST.BATCHSEQ, s3materialtype.sysid ,s3COLOURS.SYSID,"
 
             End If
@@ -93,8 +93,8 @@ Partial Public Class frmMachines
                 X = 0
                 Z = 0
                 ' Z carries the Y size here; EDGE2 and EDGE4 widen it, EDGE1 and EDGE3 widen X.
-                X = myRec.Fields("sx").Value
-                Z = myRec.Fields("sy").Value
+                If Not IsDBNull(myRec.Fields("sx").Value) Then X = myRec.Fields("sx").Value
+                If Not IsDBNull(myRec.Fields("sy").Value) Then Z = myRec.Fields("sy").Value
 
 
                 ' Only a field reading "True" adds tape; a null edge gives an empty string and
@@ -122,9 +122,8 @@ Partial Public Class frmMachines
                 lstItem.SubItems.Add("")
                 lstItem.SubItems(1).Text = myRec.Fields("sOURCODE").Value.ToString
                 lstItem.SubItems(1).Tag = myRec.Fields("sSTOCKID").Value.ToString
-                ' Colour rows are outer-joined, so a null cCOLOR can fail this conversion and end
-                ' the fill through the outer Catch.
-                lstItem.SubItems(0).BackColor = Color.FromArgb(myRec.Fields("cCOLOR").Value)
+                ' Colour rows are outer-joined, so a null cCOLOR leaves the default back colour.
+                If Not IsDBNull(myRec.Fields("cCOLOR").Value) Then lstItem.SubItems(0).BackColor = Color.FromArgb(myRec.Fields("cCOLOR").Value)
                 lstItem.SubItems(0).ForeColor = Color.Black
                 lstItem.SubItems.Add("")
                 lstItem.SubItems(2).Text = myRec.Fields("sDESCRIPTION").Value.ToString
@@ -191,8 +190,7 @@ Partial Public Class frmMachines
         Dim lRemain As Integer = 0
 
 
-        ' The remaining label changes only when DETAIL has rows; rows whose QTY fails to add are
-        ' skipped.
+        ' Rows whose QTY fails to add are skipped.
         For y As Integer = 0 To myDataSet.Tables("DETAIL").Rows.Count - 1
             Try
                 lRemain = lRemain + myDataSet.Tables("DETAIL").Rows(y).Item("QTY")
@@ -201,6 +199,7 @@ Partial Public Class frmMachines
 
             End Try
         Next
+        Me.lRemain.Text = lRemain.ToString() + " parts remaining on list"
 
         Dim myitem As ListViewItem
         lCut = 0
@@ -298,7 +297,7 @@ Partial Public Class frmMachines
 
                     myRec.Open(sSQLcommand)
 
-                    myRec.MoveFirst()
+                    If Not myRec.EOF Then myRec.MoveFirst()
 
                     While Not myRec.EOF
 
