@@ -53,7 +53,7 @@ Partial Public Class frmMachines
                 If myDataSet.Tables("DETAIL").Rows(I)("CHECK2") = True Then
                     D = D + 1
                     myCutBarcode = "01010"
-                    strSQL = "UPDATE s3SAWLIST SET CUTstatus=2, STARTPROC= '" & Format(nDate, "MM/dd/yyyy HH:mm:ss:fff") & "', TIMINGSEQ = '"
+                    strSQL = "UPDATE s3SAWLIST SET CUTstatus=2, STARTPROC= '" & Format(nDate, "yyyyMMdd HH:mm:ss:fff") & "', TIMINGSEQ = '"
                     strSQL = strSQL & timingsecNumber.ToString & "' WHERE SYSID=?"
 
                     Dim myCommand As New OleDbCommand
@@ -205,6 +205,7 @@ Partial Public Class frmMachines
             ' This keeps the timer label 5 pixels from the form's right and top edges.
             ProcessTimer.Location = New Point(Me.Width - ProcessTimer.Width - 5, 5)
         Catch ex As Exception
+            cMsgBoxOK("OK", "Error :" & If(ex.InnerException Is Nothing, ex.Message, ex.InnerException.ToString), "Error in Cutting Update", True, True)
         End Try
     End Sub
 
@@ -382,6 +383,8 @@ Partial Public Class frmMachines
             ' A read error is shown, but the label still prints with whatever was read so far, or
             ' "na".
             MsgBox(Ex.ToString, MsgBoxStyle.OkOnly)
+        Finally
+            Reader.Close()
         End Try
 
         Try
@@ -431,6 +434,9 @@ Partial Public Class frmMachines
         ev.DrawString("Handing: " & mHanding, mDef1, Brushes.Black, 47, 10 + (qFactor * 4))
         If Not (mROUTEVOL = "") Then ev.DrawString(mROUTEVOL, mDef1, Brushes.Black, 2, 10 + (qFactor * 5))
         If Not (mRT = "") Then ev.DrawString("Routing: " & mRT, mDef1, Brushes.Black, 2, 10 + (qFactor * 8))
+        mDef1.Dispose()
+        mDef2.Dispose()
+        mDef3.Dispose()
 
     End Sub
 
