@@ -96,6 +96,7 @@ Partial Public Class frmMachines
         If myRS.Fields("sGROOVE4Y").Value <> 0 Then drilling = drilling & "R:" & myRS.Fields("sGROOVE4Y").Value.ToString & ":" & getTypeCode("GROOVE", s3GBCode.FixNullInt(myRS.Fields("GROOVE4TYPE").Value).ToString) & ", "
         ' The depth comes from groove 1 only and is shown once for all grooves.
         lDepth = myRS.Fields("sGROOVE1Z").Value.ToString
+        myRS.Close()
 
         Try
         Catch ex As Exception
@@ -164,6 +165,9 @@ Partial Public Class frmMachines
         ' groove string has content.
         If drilling <> "" Or groove <> "" Then ppea.Graphics.DrawString("            " & drilling & " d:" & lDepth, myFont, Brushes.Black, 2, 10 + (breaker * 7))
         If lRouting <> "" Then ppea.Graphics.DrawString("Routing: " & lRouting, myFont, Brushes.Black, 2, 10 + (breaker * 8))
+        myFont.Dispose()
+        f2.Dispose()
+        f3.Dispose()
     End Sub
 
     ''' <summary>
@@ -261,9 +265,9 @@ Partial Public Class frmMachines
                         startTimeForSeq = s3GBCode.FixNull(cmd.ExecuteScalar)
                     Catch ex As Exception
                         startTimeForSeq = endTimeForItem
-                        ' The timestamp is written as literal text, month first, with milliseconds
+                        ' The timestamp is written as literal text, yyyyMMdd first, with milliseconds
                         ' after a colon. ENDPROC below uses the same pattern.
-                        mySQL = "UPDATE s3SAWLIST SET STARTPROC='" & Format(startTimeForSeq, "MM/dd/yyyy HH:mm:ss:fff") & "' WHERE SYSID=?"
+                        mySQL = "UPDATE s3SAWLIST SET STARTPROC='" & Format(startTimeForSeq, "yyyyMMdd HH:mm:ss:fff") & "' WHERE SYSID=?"
                         cmd.Connection = myDad.myOleConnection
                         cmd.CommandText = mySQL
                         cmd.Parameters.Clear()
@@ -290,10 +294,11 @@ Partial Public Class frmMachines
                     Catch
                         S = 0
                     End Try
+                    If Double.IsNaN(S) Then S = 0
                     ' write the sql of the CUTTING DATE 
-                    mySQL = "UPDATE s3SAWLIST SET CUTstatus=3, CUTDATE='" & Format(Now, "MM/dd/yyyy")
+                    mySQL = "UPDATE s3SAWLIST SET CUTstatus=3, CUTDATE='" & Format(Now, "yyyyMMdd")
 
-                    mySQL = mySQL & "', ENDPROC='" & Format(endTimeForItem, "MM/dd/yyyy HH:mm:ss:fff") & "'"
+                    mySQL = mySQL & "', ENDPROC='" & Format(endTimeForItem, "yyyyMMdd HH:mm:ss:fff") & "'"
 
                     mySQL = mySQL + ", TIMETAKEN = '" + S.ToString + "' " & _
                             " WHERE SYSID=?"
@@ -305,9 +310,11 @@ Partial Public Class frmMachines
                     Try
                         cmd.ExecuteScalar()
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
+                        Continue For
                     End Try
 
+                    sysroute = 0 : routeSeed = 0
                     tCount = 0
                     ' This is the stage order used if the lookup below fails.
                     wCount = 5
@@ -353,8 +360,8 @@ Partial Public Class frmMachines
 
                                     ' sysroute and routeSeed are overwritten on each row, so after
                                     ' both loops they hold the last matching order detail's
-                                    ' values. sysroute starts at 0 once per click and is not reset
-                                    ' between DETAIL rows.
+                                    ' values. Both are reset to 0 at the start of each DETAIL
+                                    ' row.
                                     sysroute = orders.Fields("SYSID").Value
                                     mySQL = "select sROUTESTAGE from s3ORDERDETAIL where sysid = '" & sysroute.ToString & "'"
                                     cmd.Connection = myDad.myOleConnection
@@ -491,7 +498,11 @@ Partial Public Class frmMachines
                     ' Add PrintPage handler to print pages;
                     AddHandler MyPrintDoc.PrintPage, AddressOf PrintDocumentOnPrintPageFromDLL
                     If bDisablePrint.Checked = False Then
-                        MyPrintDoc.Print()
+                        Try
+                            MyPrintDoc.Print()
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                        End Try
                     Else
                     End If
                 End If
@@ -515,7 +526,7 @@ Partial Public Class frmMachines
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
