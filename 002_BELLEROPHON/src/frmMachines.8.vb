@@ -62,6 +62,7 @@ Partial Public Class frmMachines
             RefreshCutlist()
         Catch myEx As Exception
             'Something went wrong
+            s3GBCode.cMsgBoxOK("OK", "Error :" & If(myEx.InnerException, myEx).ToString, "Error in Cutting Undo", True, True)
         End Try
 
     End Sub
@@ -96,6 +97,7 @@ Partial Public Class frmMachines
             RefreshCutlist()
         Catch myEx As Exception
             'Something went wrong
+            s3GBCode.cMsgBoxOK("OK", "Error :" & If(myEx.InnerException, myEx).ToString, "Error in Cutting Undo", True, True)
         End Try
 
     End Sub
