@@ -224,6 +224,7 @@ Partial Public Class frmManuCutList
                 machinesRecordset.MoveNext()
             End While
         End If
+        machinesRecordset.Close()
         SawToSendDropDown.SelectedIndex = 0
     End Sub
 
@@ -258,6 +259,7 @@ Partial Public Class frmManuCutList
                 machinesRecordset.MoveNext()
             End While
         End If
+        machinesRecordset.Close()
         planForSawDropDown.SelectedIndex = 0
     End Sub
 
@@ -398,11 +400,12 @@ Partial Public Class frmManuCutList
                     colourRS.MoveNext()
 
                 End While
-                tbPlanTot.Text = CStr(CInt(tbMon1Perc.Text) + CInt(tbMon2Perc.Text) + CInt(tbMon3Perc.Text) + CInt(tbMon4Perc.Text) + CInt(tbMon5Perc.Text) + CInt(tbMon6Perc.Text))
+                tbPlanTot.Text = CStr(CInt(Val(tbMon1Perc.Text)) + CInt(Val(tbMon2Perc.Text)) + CInt(Val(tbMon3Perc.Text)) + CInt(Val(tbMon4Perc.Text)) + CInt(Val(tbMon5Perc.Text)) + CInt(Val(tbMon6Perc.Text)))
             Catch ex As Exception
                 'whatever, best just ignore it...
             End Try
 
+            If (colourRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then colourRS.Close()
             loadin = False
         End If
     End Sub
@@ -439,8 +442,8 @@ Partial Public Class frmManuCutList
         Catch ex As Exception
 
         End Try
-        sqlRs.Close()
-        cbMatType.SelectedIndex = 0
+        If (sqlRs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then sqlRs.Close()
+        If cbMatType.Items.Count > 0 Then cbMatType.SelectedIndex = 0
     End Sub
 
     Private Sub cbMatType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMatType.SelectedIndexChanged
