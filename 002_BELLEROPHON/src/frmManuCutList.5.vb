@@ -108,6 +108,8 @@ Partial Public Class frmManuCutList
                 rsm1.MoveNext()
             End While
         Catch ex As Exception
+        Finally
+            If rsm1.State = ObjectStateEnum.adStateOpen Then rsm1.Close()
         End Try
 
         tbGT1.Text = GT1.ToString
@@ -224,11 +226,16 @@ Partial Public Class frmManuCutList
                 End While
                 rs.Close()
             Catch ex As Exception
+            Finally
+                If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             End Try
-            ' RefreshCount reads the columns by index, so their order above must stay as it is.
-            RefreshCount()
-            ' loadin is cleared before RefreshCustList so that the order grid can load.
-            loadin = False
+            Try
+                ' RefreshCount reads the columns by index, so their order above must stay as it is.
+                RefreshCount()
+            Finally
+                ' loadin is cleared before RefreshCustList so that the order grid can load.
+                loadin = False
+            End Try
         End If
 
         ' This total runs on every call, even when loadin skipped the reload. Val counts a
@@ -315,6 +322,8 @@ Partial Public Class frmManuCutList
                 End While
                 rs.Close()
             Catch ex As Exception
+            Finally
+                If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             End Try
             ' RefreshCount reads only lvCutList, so the missing list does not change the totals.
             RefreshCount()
