@@ -28,9 +28,9 @@ Partial Public Class frmManuCutList
                 ' exactly those whose parts are totalled here.
                 strsql &= " Where " & SQLtypes("PRODUCT", False)
 
-                ' Grouping also by stock type means one material and colour can appear on several
-                ' rows, one per stock type.
-                strsql &= " GROUP BY s3MATERIALTYPE.sDESCRIPTION, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKTYPES.sTYPECODE, s3STOCKTYPES.sTYPEDESC"
+                ' Grouping by material and colour only gives one row per material and colour,
+                ' whatever the stock type.
+                strsql &= " GROUP BY s3MATERIALTYPE.sDESCRIPTION, s3COLOURS.cNAME, s3COLOURS.cCOLOR"
                 strsql &= " ORDER BY QTY DESC, COLOUR, MATTYPE"
 
 
@@ -46,9 +46,11 @@ Partial Public Class frmManuCutList
                     ' subitems 1 to 3.
                     lviLISTitemX.SubItems.Add("")
                     lviLISTitemX.SubItems(1).Text = rsGET.Fields("COLOUR").Value.ToString
-                    ' cCOL is read as an ARGB integer. A part with no colour row gives DBNull,
-                    ' CInt then throws, and the outer Catch stops filling both lists.
-                    lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
+                    ' cCOL is read as an ARGB integer. A part with no colour row gives DBNull and
+                    ' keeps the default back colour.
+                    If Not IsDBNull(rsGET.Fields("cCOL").Value) Then
+                        lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
+                    End If
                     frmMachineProcessList.brightnessCheck(lviLISTitemX.SubItems(1))
 
                     lviLISTitemX.SubItems.Add("")
@@ -74,7 +76,7 @@ Partial Public Class frmManuCutList
 
 
                 ' This starts as one space, so an empty order set leaves a length of 1. Remove(-2,
-                ' 3) then throws and the Catch falls back to 1=1, which matches every row of
+                ' 3) then throws and the Catch falls back to 1=0, which matches no row of
                 ' s3ORDERBOM.
                 Dim sORDERS As String = " "
 
@@ -91,8 +93,8 @@ Partial Public Class frmManuCutList
 
                 sGetOrdsSQL &= "  Where " & SQLtypes("PRODUCT", False)
 
+                Dim sGO As New ADODB.Recordset
                 Try
-                    Dim sGO As New ADODB.Recordset
                     sGO.ActiveConnection = myDad.myConnection
                     With sGO
 
@@ -116,9 +118,11 @@ Partial Public Class frmManuCutList
                         sORDERS = sORDERS.Remove(sORDERS.Length - 3, 3)
                     End With
                 Catch ex As Exception
-                    ' Any failure here widens the filter to all orders rather than stopping the
-                    ' refresh.
-                    sORDERS = " 1=1 "
+                    ' Any failure here leaves the filter matching no orders rather than stopping
+                    ' the refresh.
+                    sORDERS = " 1=0 "
+                Finally
+                    If sGO.State = ADODB.ObjectStateEnum.adStateOpen Then sGO.Close()
                 End Try
 
                 Dim strsqlX As String = ""
@@ -146,7 +150,9 @@ Partial Public Class frmManuCutList
                     lviLISTitemX.SubItems.Add("")
 
                     lviLISTitemX.SubItems(1).Text = rsGET.Fields("COLOUR").Value.ToString
-                    lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
+                    If Not IsDBNull(rsGET.Fields("cCOL").Value) Then
+                        lviLISTitemX.SubItems(1).BackColor = Color.FromArgb(CInt(rsGET.Fields("cCOL").Value))
+                    End If
                     frmMachineProcessList.brightnessCheck(lviLISTitemX.SubItems(1))
 
                     lviLISTitemX.SubItems.Add("")
@@ -165,6 +171,8 @@ Partial Public Class frmManuCutList
 
             Catch ex As Exception
 
+            Finally
+                If rsGET.State = ADODB.ObjectStateEnum.adStateOpen Then rsGET.Close()
             End Try
             ' This runs after the Try, so loadin is cleared even when a query or a conversion
             ' fails partway.
@@ -242,6 +250,7 @@ Partial Public Class frmManuCutList
         Catch ex As Exception
             Dim yy As Exception
             yy = ex
+            MessageBox.Show(ex.Message)
 
         End Try
         ' Close has its own Try so it is still attempted after a failed read.
@@ -352,8 +361,8 @@ Partial Public Class frmManuCutList
 
 
                     strsql &= " SELECT "
-                    ' Rows are still grouped by s3COLOURS.SYSID, so one part in two colours gives
-                    ' two rows, both shown as -1 and MIXED COLOURS.
+                    ' Rows are not grouped by colour, so one part in several colours gives one
+                    ' row, shown as -1 and MIXED COLOURS.
                     strsql &= " -1 AS COLORID, "
                     strsql &= " 'MIXED COLOURS' AS 'COLORNAME', s3STOCKDESCRIPTION.sOURCODE AS 'PARTCODE', "
                     strsql &= " s3MATERIALTYPE.sDESCRIPTION AS 'MATDESC', SUM(s3ORDERBOM.QTY) AS 'PARTQTY', s3STOCKDESCRIPTION.sSTOCKID AS PARTID, s3STOCKSTRUCTURE.sX AS 'PARTX', "
@@ -371,7 +380,7 @@ Partial Public Class frmManuCutList
                     strsql &= SQLtypes("PART", False) & " AND "
                     strsql &= "(((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & cnstLIVEORDER & _
                         ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ")) "
-                    strsql &= " GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3COLOURS.cCOLOR, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
+                    strsql &= " GROUP BY s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
                     strsql &= " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID"
                     strsql &= " HAVING "
                     strsql &= " "
@@ -409,7 +418,7 @@ Partial Public Class frmManuCutList
                     strsql &= " (((s3ORDERINFO.sACTDATE)<'" & sDATES & "') AND (s3ORDERS.ORDPROGRESS>=" & cnstAMENDOVER & ") AND (s3ORDERS.ORDSTATUS=" & cnstLIVEORDER & _
                         ")  AND (s3ORDERTYPE.sLEVEL1=" & sTYPE & ") "
                     strsql &= ") "
-                    strsql &= " GROUP BY s3COLOURS.SYSID, s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
+                    strsql &= " GROUP BY s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sSTOCKID, s3STOCKSTRUCTURE.sX, "
                     strsql &= " s3STOCKSTRUCTURE.sY, s3STOCKSTRUCTURE.sZ, s3MATERIALTYPE.sDESCRIPTION, s3MATERIALTYPE.SYSID, "
                     strsql &= " s3RANGES.rRANGENAME,s3RANGES.SYSID, s3ORDERINFO.sORDERID "
                     strsql &= " HAVING "
