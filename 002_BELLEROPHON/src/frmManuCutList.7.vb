@@ -10,6 +10,7 @@ Partial Public Class frmManuCutList
         Dim mySql As String
         Dim myCommand As New OleDb.OleDbCommand
         Dim isserv As String
+        Dim failedItems As New System.Collections.Generic.List(Of ListViewItem)
         myCommand.Connection = myDad.myOleConnection
         For Each myItem In lvCutList.Items
 
@@ -51,6 +52,7 @@ Partial Public Class frmManuCutList
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
+                    failedItems.Add(myItem)
                     ' The lookups only make the message clearer. A failure in them is ignored so
                     ' the loop can continue.
                     Try
@@ -90,6 +92,7 @@ Partial Public Class frmManuCutList
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
+                    failedItems.Add(myItem)
                     Try
                         Dim StockID As String = s3GBCode.GetText("sOURCODE", "s3STOCKDESCRIPTION", "sSTOCKID=" & myItem.SubItems(1).Tag.ToString, myDad)
                         Dim ColorName As String = s3GBCode.GetText("cNAME", "s3COLOURS", "SYSID=" & myItem.SubItems(0).Tag.ToString, myDad)
@@ -103,23 +106,25 @@ Partial Public Class frmManuCutList
         ' before the delete, because the link is selected from the s3ORDERBOM rows that the delete
         ' then removes.
         For Each myItem In lvCutList.Items
+            If failedItems.Contains(myItem) Then Continue For
             Dim myCOLOR As String = myItem.SubItems(0).Tag.ToString
             Dim myCOLORORIGINAL As String = myItem.SubItems(0).Tag.ToString
-            ' With Batch All ticked, "-1" is used as the colour filter of the link insert below.
+            ' With Batch All ticked, myCOLOR is "-1" and the link insert below matches the part in every colour.
             If cbBatchAll.Checked = True Then myCOLOR = "-1"
             ' There is no column list, so the values follow s3ORDERBATCH's column order: order id,
             ' batch number, the row's quantity text, 0. DISTINCT gives one link per order even
             ' when the order has several BOM rows for this colour and part.
-            mySql = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & myBatchNewNo.ToString & ",?,0 FROM s3ORDERBOM WHERE COLORID=? AND PARTID=?"
+            mySql = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & myBatchNewNo.ToString & ",?,0 FROM s3ORDERBOM WHERE " & IIf(cbBatchAll.Checked, "", "COLORID=? AND ") & "PARTID=?"
             myCommand.CommandText = mySql
             myCommand.Parameters.Clear()
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(3).Text)
-            myCommand.Parameters.AddWithValue("?", myCOLOR)
+            If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", myCOLOR)
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
             Try
                 myCommand.ExecuteScalar()
             Catch exp As Exception
                 s3GBCode.cMsgBoxOK("Ok", "Error Inserting ORDER BATCH data.", "Error", False, False)
+                Continue For
             End Try
 
             If cbBatchAll.Checked = False Then
@@ -131,6 +136,7 @@ Partial Public Class frmManuCutList
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
+                    s3GBCode.cMsgBoxOK("Ok", "Error Deleting ORDER BOM data.", "Error", False, False)
                 End Try
             Else
                 ' With Batch All ticked, the part is removed from s3ORDERBOM in every colour.
@@ -141,6 +147,7 @@ Partial Public Class frmManuCutList
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
+                    s3GBCode.cMsgBoxOK("Ok", "Error Deleting ORDER BOM data.", "Error", False, False)
                 End Try
             End If
         Next
@@ -264,10 +271,11 @@ Partial Public Class frmManuCutList
             updateCommand.Connection = myDad.myOleConnection
             updateCommand.CommandText = strUpdate
             Try
-                ' Update errors are ignored. If GetStockCOLOURID returned 0, the update filters on
+                ' Update errors are shown in a message. If GetStockCOLOURID returned 0, the update filters on
                 ' sCOLOURID=0.
                 updateCommand.ExecuteScalar()
             Catch exp As Exception
+                MsgBox("Error in UpdateStock Procedure. " & exp.Message)
             End Try
         End If
         If allocated > 0 Then
@@ -280,6 +288,7 @@ Partial Public Class frmManuCutList
             Try
                 updateCommand1.ExecuteScalar()
             Catch exp As Exception
+                MsgBox("Error in UpdateStock Procedure. " & exp.Message)
             End Try
         End If
     End Sub
@@ -300,6 +309,7 @@ Partial Public Class frmManuCutList
             Try
                 updateCommand.ExecuteScalar()
             Catch exp As Exception
+                MsgBox("Error in RemoveStock Procedure. " & exp.Message)
             End Try
         End If
         If allocated > 0 Then
@@ -312,6 +322,7 @@ Partial Public Class frmManuCutList
             Try
                 updateCommand1.ExecuteScalar()
             Catch exp As Exception
+                MsgBox("Error in RemoveStock Procedure. " & exp.Message)
             End Try
         End If
     End Sub
@@ -381,6 +392,7 @@ Partial Public Class frmManuCutList
             Dim myBatchNewNo As Long = s3GBCode.GetNewBatchSeed(myDad)
             Dim myBatchSeqNo As Long = s3GBCode.GetNewBatchSeed(myDad)
             Dim mySql As String
+            Dim failedMissing As New System.Collections.Generic.List(Of ListViewItem)
             myCommand.Connection = myDad.myOleConnection
             For Each lvNewItem As ListViewItem In Me.lvMissing.Items
                 If lvNewItem.Checked = True Then
@@ -401,10 +413,12 @@ Partial Public Class frmManuCutList
                     myCommand.Parameters.AddWithValue("?", lvNewItem.SubItems(3).Text)
                     myCommand.Parameters.AddWithValue("?", lvNewItem.SubItems(7).Tag)
                     Try
-                        ' A failed insert is ignored silently. The delete below still runs for
-                        ' that row.
+                        ' A failed insert is reported, and that row is kept out of the deletes
+                        ' below.
                         myCommand.ExecuteScalar()
                     Catch exp As Exception
+                        failedMissing.Add(lvNewItem)
+                        s3GBCode.cMsgBoxOK("Ok", "A ticked missing item was not sent to " & Me.SawToSendDropDown.Text & " as there was an error.", "Error", False, False)
                     End Try
                 End If
             Next
@@ -414,7 +428,7 @@ Partial Public Class frmManuCutList
             For Each lvNewItem As ListViewItem In Me.lvMissing.Items
                 ' Deletes run only after all the inserts. They match on colour and part, so every
                 ' s3ORDERMISSING row for that pair is removed.
-                If lvNewItem.Checked = True Then
+                If lvNewItem.Checked = True AndAlso Not failedMissing.Contains(lvNewItem) Then
                     ' DELETE MISSING ITEM
                     mySql = "DELETE FROM s3ORDERMISSING WHERE COLORID=? AND PARTID=?"
                     myCommand.CommandText = mySql
@@ -424,6 +438,7 @@ Partial Public Class frmManuCutList
                     Try
                         myCommand.ExecuteScalar()
                     Catch exp As Exception
+                        s3GBCode.cMsgBoxOK("Ok", "Error Deleting ORDER MISSING data.", "Error", False, False)
                     End Try
                 End If
             Next
