@@ -122,10 +122,11 @@ Partial Public Class frmManuCutSched
             cmdex.CommandText = cmdText
             Try
                 ' If no row matches, ExecuteScalar returns Nothing and CInt gives 0. A DBNull
-                ' capacity throws and is caught, which leaves the previous text in place.
+                ' capacity throws and is caught, which clears the text.
                 rc = CInt(cmdex.ExecuteScalar)
                 txtgroupcap.Text = rc.ToString
             Catch ex As Exception
+                txtgroupcap.Text = ""
             End Try
         Else
             cMsgBoxOK("Ok", "Please setup machine groups first in machine management before using this screen.", "Information", False, False)
@@ -150,6 +151,7 @@ Partial Public Class frmManuCutSched
             rc = CInt(cmdex.ExecuteScalar)
             txtgroupcap.Text = rc.ToString
         Catch ex As Exception
+            txtgroupcap.Text = ""
         End Try
         updateGroupCapacity()
 
@@ -203,11 +205,11 @@ Partial Public Class frmManuCutSched
             Loop
         End If
 
+        Checkcount()
+
         ' Selecting the first machine runs cutCapPlanDropDown_SelectedIndexChanged, which loads
         ' that machine's capacities and slots.
         cutCapPlanDropDown.SelectedIndex = 0
-
-        Checkcount()
     End Sub
     'Check machine is on scheduling or not
     Public Sub Checkcount()
@@ -333,9 +335,11 @@ Partial Public Class frmManuCutSched
 
                 ' Each rank becomes its percentage of the total. For example, ranks 1 and 3 give a
                 ' total of 4, shown as 25.00 and 75.00.
-                For Each lvItem In lvColorRank.Items
-                    lvItem.SubItems(2).Text = Format(((100 / Total) * Val(lvItem.SubItems(2).Text)), "0.00")
-                Next
+                If Total <> 0 Then
+                    For Each lvItem In lvColorRank.Items
+                        lvItem.SubItems(2).Text = Format(((100 / Total) * Val(lvItem.SubItems(2).Text)), "0.00")
+                    Next
+                End If
 
             End If
 
@@ -387,6 +391,7 @@ Partial Public Class frmManuCutSched
     End Sub
     Private Sub tbSelect_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSelect.SelectedIndexChanged
         ' SubItems(1) is the colour SYSID, which is kept in Tag; SubItems(2) is the ARGB value.
+        If tbSelect.SelectedItems.Count = 0 Then Exit Sub
         CurrentTb.Text = tbSelect.SelectedItems(0).SubItems(0).Text
         CurrentTb.Tag = tbSelect.SelectedItems(0).SubItems(1).Text
         CurrentTb.BackColor = Color.FromArgb(CInt(tbSelect.SelectedItems(0).SubItems(2).Text))
@@ -473,6 +478,8 @@ Partial Public Class frmManuCutSched
                 myrs.MoveNext()
             Loop
         Catch ex As Exception
+        Finally
+            If myrs.State <> 0 Then myrs.Close()
         End Try
         ' This line sits after the outer Catch, so loadin is reset even when reading stops part
         ' way.
