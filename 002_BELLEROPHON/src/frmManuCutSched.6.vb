@@ -128,13 +128,20 @@ Partial Public Class frmManuCutSched
         SQLCom2.Parameters.AddWithValue("?", tbWeekCap.Text)
         SQLCom2.Parameters.AddWithValue("?", hiddenCutCapPlanList.Text)
         Try
-            ' An UPDATE returns no scalar, so qty stays 0. Errors are swallowed and the group
-            ' total is still recalculated.
+            ' An UPDATE returns no scalar, so qty stays 0. Errors are reported and the group
+            ' total is not recalculated.
             qty = SQLCom2.ExecuteScalar()
         Catch ex As Exception
+            cMsgBoxOK("Ok", "There was an Error updating the value.", "Error", False, False)
+            loadin = False
+            Exit Sub
         End Try
 
-        updateGroupCapacity()
+        Try
+            updateGroupCapacity()
+        Catch ex As Exception
+            cMsgBoxOK("Ok", "There was an Error updating the value.", "Error", False, False)
+        End Try
         loadin = False
     End Sub
     Private Sub updateGroupCapacity()
@@ -152,9 +159,12 @@ Partial Public Class frmManuCutSched
         SQLCom.Parameters.AddWithValue("?", GlobGroupNumber.ToString)
         Try
             ' If no machine matches, the sum is null and the conversion throws. groupcapacity then
-            ' stays 0, and 0 is written to the group.
+            ' stays 0, and 0 is written to the group. Other errors leave the stored total as it is.
             groupcapacity = SQLCom.ExecuteScalar()
+        Catch ex As InvalidCastException
         Catch ex As Exception
+            cMsgBoxOK("Ok", "There was an Error updating the value.", "Error", False, False)
+            Exit Sub
         End Try
 
 
@@ -233,11 +243,11 @@ Partial Public Class frmManuCutSched
                 ' The text is stored as typed, with no numeric check.
                 SQLComm.Parameters.AddWithValue("?", tbWeeksToPull.Text)
                 Try
-                    ' Errors from the update itself are caught here, so the outer message appears
-                    ' only for errors raised while preparing the command.
+                    ' Errors from the update itself are caught here and passed on, so the outer
+                    ' message appears for them as well.
                     SQLComm.ExecuteScalar()
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             Catch ex As Exception
@@ -263,11 +273,12 @@ Partial Public Class frmManuCutSched
         myCommand.Parameters.AddWithValue("?", GlobGroupNumber.ToString)
 
         Try
-            ' A NULL total throws on conversion and leaves the label unchanged. No matching row
-            ' gives Nothing, which shows as 0.
+            ' A NULL total throws on conversion and clears the label. No matching row gives
+            ' Nothing, which shows as 0.
             Dim GroupCap As Integer = myCommand.ExecuteScalar
             txtgroupcap.Text = GroupCap.ToString
         Catch ex As Exception
+            txtgroupcap.Text = ""
         End Try
 
     End Sub
