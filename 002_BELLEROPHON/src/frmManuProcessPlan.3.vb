@@ -267,6 +267,8 @@ Partial Public Class frmManuProcessPlan
 
         Catch ex As Exception
 
+        Finally
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
 
     End Sub
