@@ -292,10 +292,14 @@ Partial Public Class frmManuProcessPlan
             Dim CapCheck As Integer
             Try
                 ' An empty result converts to 0 and shows "0". A DBNull capacity fails the
-                ' conversion and is swallowed, leaving txtgroupcap unchanged.
+                ' conversion and clears txtgroupcap; a failed query also tells the user.
                 CapCheck = GetCap.ExecuteScalar
                 txtgroupcap.Text = CapCheck.ToString
+            Catch ex As InvalidCastException
+                txtgroupcap.Text = ""
             Catch ex As Exception
+                txtgroupcap.Text = ""
+                s3GBCode.cMsgBoxOK("Ok", "The capacity of the selected machine group could not be read: " & ex.Message, "Information", False, False)
             End Try
         Else
             s3GBCode.cMsgBoxOK("Ok", "Please setup machine groups first in machine management before using this screen.", "Information", False, False)
@@ -343,8 +347,9 @@ Partial Public Class frmManuProcessPlan
             ClearSlots() 'no machines, blank the grid
             xscMain.Enabled = False
         End If
-        cutCapPlanDropDown.SelectedIndex = 0
+        myRecordSet.Close()
         Checkcount()
+        cutCapPlanDropDown.SelectedIndex = 0
     End Sub
     Public Sub Checkcount()
         ' This counts machines with sCAPACITY = 1 in the group held in GlobGroupNumber, which
