@@ -169,7 +169,6 @@ Partial Public Class frmManuProcessPlan
         End Try
         ' This runs after the machine update, so the group sum includes the new weekly capacity.
         updateGroupCapacity()
-        CalcCapacity(sender)
     End Sub
 
     Private Sub tbWeekCap_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbWeekCap.EditValueChanged
@@ -212,7 +211,7 @@ Partial Public Class frmManuProcessPlan
         If bShowSun = True Then iDays = iDays + 1
         ' Val turns empty or non-numeric average-parts text into 0, so daily capacity becomes 0
         ' rather than throwing here.
-        tbDailyCap.Text = Format(CInt(Val(tbAvParts.Text)) * CInt(tbWeekCap.Text) / (5 + iDays), "0")
+        tbDailyCap.Text = Format(CInt(Val(tbAvParts.Text)) * CInt(Val(tbWeekCap.Text)) / (5 + iDays), "0")
         tbMonCap.Text = Format((CInt(tbDailyCap.Text) / cnt), "0")
         tbTueCap.Text = Format((CInt(tbDailyCap.Text) / cnt), "0")
         tbWedCap.Text = Format((CInt(tbDailyCap.Text) / cnt), "0")
@@ -239,6 +238,7 @@ Partial Public Class frmManuProcessPlan
                 Try
                     cmd.ExecuteScalar()
                 Catch ex As Exception
+                    Throw
                 End Try
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error updating the value.", "Error", False, False)
@@ -290,7 +290,7 @@ Partial Public Class frmManuProcessPlan
             iGroupCap = cmd.ExecuteScalar
             txtgroupcap.Text = iGroupCap.ToString
         Catch ex As Exception
-
+            txtgroupcap.Text = ""
         End Try
         updateGroupCapacity()
         cmd2 = New OleDbCommand
@@ -321,6 +321,7 @@ Partial Public Class frmManuProcessPlan
             iGroupCap = cmd.ExecuteScalar
             txtgroupcap.Text = iGroupCap.ToString
         Catch ex As Exception
+            txtgroupcap.Text = ""
         End Try
     End Sub
 
@@ -352,6 +353,7 @@ Partial Public Class frmManuProcessPlan
         If hiddenCheckList.Text = True Then
             ' Int truncates instead of rounding, so 200 / 3 shows 66 here but 67 from CalcParts.
             ' Saturday and Sunday are not recalculated in this branch.
+            tbDailyCap.Text = Format(CInt(Val(tbAvParts.Text)) * CInt(Val(tbWeekCap.Text)) / (5 + If(bShowSat, 1, 0) + If(bShowSun, 1, 0)), "0")
             tbMonCap.Text = Int(CInt(tbDailyCap.Text) / cnt).ToString
             tbTueCap.Text = Int(CInt(tbDailyCap.Text) / cnt).ToString
             tbWedCap.Text = Int(CInt(tbDailyCap.Text) / cnt).ToString
