@@ -99,6 +99,7 @@ Partial Public Class frmManuProcessPlan
                 s3GBCode.UpdateData("s3CUTPLAN", "PARTCAPPERC", myTxtPer.Text, "SYSID=" & mySYSID.ToString, myDad)
             End If
         Catch ex As Exception
+            s3GBCode.cMsgBoxOK("Ok", "Capacity could not be recalculated: " & ex.Message, "Information", False, False)
 
         End Try
     End Sub
