@@ -70,6 +70,7 @@ Public Class frmManuSawQueue
                    "ORDER BY sMNAME asc"
 
     ' Keyset cursor (1) so RecordCount is valid for the empty check below.
+    Try
     rsTemp.Open(strSql, myDad.myConnection, 1, -1)
 
     oda = New OleDb.OleDbDataAdapter(strSql, myDad.myOleConnection)
@@ -109,6 +110,9 @@ Public Class frmManuSawQueue
         rsTemp.MoveNext()
       Loop
     End If
+    Finally
+      If rsTemp.State = 1 Then rsTemp.Close()
+    End Try
   End Sub
 
 
