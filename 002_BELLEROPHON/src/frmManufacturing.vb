@@ -319,9 +319,9 @@ Public Class frmManufacturing
                 manubs.FrmStart()
                 tcManageRoutes.TabPages.Add(Page1)
                 tcManageRoutes.SelectedIndex = tcManageRoutes.TabCount - 1
-            Else
-                SelectTabPage(tcManageRoutes, "Batch Schedule")
             End If
+        Else
+            SelectTabPage(tcManageRoutes, "Batch Schedule")
         End If
 
     End Sub
