@@ -99,6 +99,8 @@ Public Class frmMillMiss
             ' Any failure lands here, including a part with no colours, since MoveFirst on an
             ' empty recordset raises an error.
             tbColour.Text = "Not Found"
+        Finally
+            If myRecordSet.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordSet.Close()
         End Try
     End Sub
     Private Sub tbRange_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbRange.DropDown
@@ -125,6 +127,8 @@ Public Class frmMillMiss
         Catch ex As Exception
             ' Any failure lands here, including a part with no ranges.
             tbRange.Text = "Not Found"
+        Finally
+            If myRecordSet.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordSet.Close()
         End Try
     End Sub
     Private Sub tbColour_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbColour.SelectedIndexChanged
@@ -138,6 +142,8 @@ Public Class frmMillMiss
             tbCOLSYS.Text = myRecordSet.Fields("SYSID").Value.ToString
         Catch ex As Exception
             tbColour.Text = "Not Found"
+        Finally
+            If myRecordSet.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordSet.Close()
         End Try
     End Sub
     Private Sub tbColour_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbColour.TextChanged
@@ -148,7 +154,7 @@ Public Class frmMillMiss
         Dim bErr As Boolean = False
 
         If Not bErr Then
-            If Trim(tbColour.Text) = "" Then
+            If Trim(tbColour.Text) = "" Or tbColour.SelectedIndex < 0 Or tbColour.Text = "Not Found" Then
                 bErr = True
                 cMsgBoxOK("Ok", "You must Select a Colour from the List.", "Colour Error", False, False)
             End If
@@ -284,6 +290,7 @@ Public Class frmMillMiss
                     tbPartID.Text = ""
                     tbDesc.Text = ""
                 End If
+                myRs.Close()
             End If
         End If
     End Sub
@@ -323,11 +330,11 @@ Public Class frmMillMiss
         GetMissing()
     End Sub
     Private Sub GetMissing()
+        Dim Rs As New ADODB.Recordset
         Try
             Dim strSQL As String = ""
-            Dim Rs As New ADODB.Recordset
 
-            ' The window runs from now minus seven days to now, to the minute. Rows timed later
+            ' The window runs from now minus seven days to now, to the second. Rows timed later
             ' than now are left out.
             strSQL = "SELECT s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE, s3MATERIALTYPE.sDESCRIPTION, " & _
                 "s3MISSINGLIST.QTY, s3STOCKSTRUCTURE.sX, " & _
@@ -340,8 +347,8 @@ Public Class frmMillMiss
                 "= s3MATERIALTYPE.SYSID ON s3MISSINGLIST.PARTID = s3STOCKDESCRIPTION.sSTOCKID " & _
                 "LEFT OUTER JOIN s3COLOURS ON s3MISSINGLIST.COLORID = s3COLOURS.SYSID " & _
                 "LEFT OUTER JOIN S3RANGES ON S3MISSINGLIST.RANGEID = S3RANGES.SYSID " & _
-                "WHERE s3MISSINGLIST.sTIME>='" & Format(Now.AddDays(-7), "MM/dd/yyyy HH:mm") & _
-                "' AND s3MISSINGLIST.sTIME <='" & Format(Now, "MM/dd/yyyy HH:mm") & "' ORDER BY s3MISSINGLIST.sTIME DESC"
+                "WHERE s3MISSINGLIST.sTIME>='" & Format(Now.AddDays(-7), "MM/dd/yyyy HH:mm:ss") & _
+                "' AND s3MISSINGLIST.sTIME <='" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "' ORDER BY s3MISSINGLIST.sTIME DESC"
 
             Rs.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             lvMissing.Items.Clear()
@@ -352,7 +359,7 @@ Public Class frmMillMiss
                     Dim newItem As New ListViewItem
                     ' Subitems are filled in column index order. Range is the last column in data,
                     ' but the designer's DisplayIndex 1 shows it second.
-                    newItem.SubItems(0).Text = Rs.Fields("cNAME").Value
+                    newItem.SubItems(0).Text = FixNull(Rs.Fields("cNAME").Value)
                     newItem.SubItems.Add("")
                     newItem.SubItems(1).Text = FixNull(Rs.Fields("sOURCODE").Value)
                     newItem.SubItems.Add("")
@@ -366,13 +373,13 @@ Public Class frmMillMiss
                     newItem.SubItems.Add("")
                     newItem.SubItems(6).Text = FixNullDbl(Rs.Fields("sZ").Value)
                     newItem.SubItems.Add("")
-                    newItem.SubItems(7).Text = Rs.Fields("FORENAME").Value + " " + _
-                        Rs.Fields("SURNAME").Value
+                    newItem.SubItems(7).Text = FixNull(Rs.Fields("FORENAME").Value) + " " + _
+                        FixNull(Rs.Fields("SURNAME").Value)
                     newItem.SubItems.Add("")
                     newItem.SubItems(8).Text = Format(Rs.Fields("sTIME").Value, _
                         "dd/MM/yyyy HH:mm")
                     newItem.SubItems.Add("")
-                    newItem.SubItems(9).Text = Rs.Fields("REASON").Value
+                    newItem.SubItems(9).Text = FixNull(Rs.Fields("REASON").Value)
                     newItem.SubItems.Add("")
                     newItem.SubItems(10).Text = Rs.Fields("BATCHNO").Value.ToString
                     newItem.SubItems.Add("")
@@ -384,6 +391,7 @@ Public Class frmMillMiss
             Rs.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Retrieving the Missing Items Over the Last 7 Days.", "Error", False, False)
+            If Rs.State = ADODB.ObjectStateEnum.adStateOpen Then Rs.Close()
         End Try
     End Sub
 
