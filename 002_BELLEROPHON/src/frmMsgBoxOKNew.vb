@@ -47,8 +47,8 @@ Public Class frmMsgBoxOKNew
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
+        mlReturn = MsgBoxResult.Ok
         Me.Dispose()
-        mlReturn = Button1.Tag
 
     End Sub
 
