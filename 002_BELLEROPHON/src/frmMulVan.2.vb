@@ -310,6 +310,7 @@ Partial Public Class frmMulVan
                 If myOrderNoFilter <> "" Then
                     dtpFrom.Value = rstOrderNo.Fields("DELDATE").Value
                     dtpTo.Value = rstOrderNo.Fields("DELDATE").Value
+                    dtpFrom.Value = rstOrderNo.Fields("DELDATE").Value
                     mybVenDoneRefresh = True
                 End If
                 rstOrderNo.MoveFirst()
