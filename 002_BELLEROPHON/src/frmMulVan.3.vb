@@ -59,7 +59,7 @@ Partial Public Class frmMulVan
                     myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("DEND").Value))
                     myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("DHAND").Value))
                     myLVItem.SubItems.Add(myRS.Fields("SYSID").Value)
-                    myLVItem.SubItems.Add(myRS.Fields("sSTOCKID").Value)
+                    myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("sSTOCKID").Value))
                     ' STATUS 1 marks a finished part and shows it in green; any other value keeps
                     ' the default colour
                     If myRS.Fields("STATUS").Value = 1 Then
@@ -72,6 +72,7 @@ Partial Public Class frmMulVan
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
     Private Sub RefreshSprayList(ByVal myLV As System.Windows.Forms.ListView, ByVal myFilter As String)
         'here we loop through all of the stuff in the database and populate the list view
@@ -99,7 +100,7 @@ Partial Public Class frmMulVan
         ' ordered item
         myList += "s3STOCKDESCRIPTION AS s3STOCKDESCRIPTION_1 INNER JOIN "
         myList += "s3STOCKSTRUCTURE AS s3STOCKSTRUCTURE_1 ON s3STOCKDESCRIPTION_1.sSTOCKID = s3STOCKSTRUCTURE_1.sSTOCKID ON "
-        myList += "s3ORDERDETAIL.sITEM = s3STOCKDESCRIPTION_1.sSTOCKID RIGHT OUTER JOIN "
+        myList += "s3ORDERDETAIL.sITEM = s3STOCKDESCRIPTION_1.sSTOCKID LEFT OUTER JOIN "
         myList += "s3COLOURS ON s3ORDERDETAIL.sCARCASS = s3COLOURS.SYSID LEFT OUTER JOIN "
         myList += "s3RANGES ON s3ORDERDETAIL.sRANGE = s3RANGES.SYSID ON s3FOROUTES.ORDLINEID = s3ORDERDETAIL.SYSID " & myFilter
 
@@ -132,6 +133,7 @@ Partial Public Class frmMulVan
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
     Private Sub RefreshSpecialList(ByVal myLV As System.Windows.Forms.ListView, ByVal myFilter As String)
         'here we loop through all of the stuff in the database and populate the list view
@@ -173,7 +175,7 @@ Partial Public Class frmMulVan
                     myLVItem.SubItems.Add(s3GBCode.FixNullInt(myRS.Fields("sZ").Value))
                     myLVItem.SubItems.Add(s3GBCode.FixNullInt(myRS.Fields("sQTY").Value))
                     myLVItem.SubItems.Add(myRS.Fields("SYSID").Value)
-                    myLVItem.SubItems.Add(myRS.Fields("sSTOCKID").Value)
+                    myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("sSTOCKID").Value))
                     If myRS.Fields("STATUS").Value = 1 Then
                         myLVItem.ForeColor = Color.Green
                     End If
@@ -184,6 +186,7 @@ Partial Public Class frmMulVan
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
     Private Sub RefreshMullionList(ByVal myLV As System.Windows.Forms.ListView, ByVal myFilter As String)
         'here we loop through all of the stuff in the database and populate the list view
@@ -216,7 +219,7 @@ Partial Public Class frmMulVan
             Do While Not myRS.EOF
                 Try
                     ' this list starts with the part code, not the order ID like the other lists
-                    Dim myOID As String = myRS.Fields("sOURCODE").Value
+                    Dim myOID As String = s3GBCode.FixNull(myRS.Fields("sOURCODE").Value)
                     Dim myLVItem As New ListViewItem(myOID)
                     myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("sSHORTDESC").Value))
                     myLVItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("cNAME").Value))
@@ -245,6 +248,7 @@ Partial Public Class frmMulVan
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
 
 #End Region
