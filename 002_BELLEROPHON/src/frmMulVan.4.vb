@@ -65,7 +65,7 @@ Partial Public Class frmMulVan
         myDR.Close()
 
         ' Show in list
-        RefreshMullionList(Me.lvMull, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 0)")
+        RefreshMullionList(Me.lvMull, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
     End Sub
 
 
@@ -190,7 +190,7 @@ Partial Public Class frmMulVan
         End Try
         myDR.Close()
         ' Show in list'
-        RefreshSprayList(Me.lvSpray, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 0)")
+        RefreshSprayList(Me.lvSpray, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
     End Sub
 
     Private Sub btnCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreate.Click
