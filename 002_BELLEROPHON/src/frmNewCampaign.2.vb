@@ -46,7 +46,7 @@ Partial Public Class frmNewCampaign
                 If hasDocument(sTASKID) = True Then
                     rgSendEmailAddress.Visible = True
                     rgSendEmailAddress.SelectedIndex = 0
-                    btnPreviewDoc.Visible = False
+                    btnPreviewDoc.Visible = True
 
                 Else
                     rgSendEmailAddress.Visible = False
@@ -115,6 +115,7 @@ Partial Public Class frmNewCampaign
 
         myCMD.Connection = myDad.myOleConnection
         lbCampTasks.Items.Clear()
+        lbCampCustTasks.Items.Clear()
         Dim myRS As New ADODB.Recordset
         myRS.ActiveConnection = myDad.myConnection
         myRS.Open("SELECT STASKNAME FROM AGTASKADMIN WHERE STASKTYPE = 'Campaign' ORDER BY STASKNAME")
