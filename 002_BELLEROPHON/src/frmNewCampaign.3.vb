@@ -214,12 +214,12 @@ Partial Public Class frmNewCampaign
 
                                         End Select
 
-                                        myCMD.CommandText = "SELECT " & rsSQL.Fields("SACTFIELDNAME").Value & _
+                                        myCMD.CommandText = "SELECT SYSID" & _
                                                         " FROM " & rsSQL.Fields("SFIELDTABLE").Value & _
                                                         " WHERE " & fieldName & " = " & "'TRUE'" & " AND CUSTOMERID = " & iCustID
 
-                                        ' The value read from the address field is used as the
-                                        ' SYSID of the address whose EMAIL is sent to. sNewCust is
+                                        ' The SYSID of the customer's default address picks the
+                                        ' address whose EMAIL is sent to. sNewCust is
                                         ' reused here; rsCust is already open, so the customer
                                         ' loop is not affected.
                                         sNewCust = "SELECT EMAIL FROM S3CUSTOMERADDRESSES WHERE SYSID = " & FixNullInt(myCMD.ExecuteScalar)
@@ -275,6 +275,7 @@ Partial Public Class frmNewCampaign
                     ' A failure for one customer is reported and the loop goes on to the next
                     ' customer.
                     cMsgBoxOK("OK", "There has been an error assigning the customer task, this task will not be assigned. If the task is emailing a document please check the document in the reports module.", "Error", True, True)
+                    If rsSQL.State <> ADODB.ObjectStateEnum.adStateClosed Then rsSQL.Close()
                 End Try
                 rsCust.MoveNext()
             End While
@@ -284,6 +285,8 @@ Partial Public Class frmNewCampaign
             myCampHist.getCampCusts(campaignID) 'refresh the list of task for the campaign
 
         End If
+
+        rsCust.Close()
 
     End Sub
 
