@@ -105,9 +105,9 @@ Partial Public Class frmNewCampaign
                                                 Case "invoice"
                                                     fldName = "defINVOICE"
                                             End Select
-                                            myCMD.CommandText = "SELECT " & QuoteName(rsParams.Fields("SACTFIELDNAME").Value) & " FROM " & QuoteName(rsParams.Fields("SFIELDTABLE").Value) & " WHERE " & fldName & " = 'TRUE' AND CUSTOMERID = " & cust_ID
-                                            ' Runs the command built on the previous line and uses
-                                            ' its result as an address SYSID. The address row's
+                                            myCMD.CommandText = "SELECT SYSID FROM " & QuoteName(rsParams.Fields("SFIELDTABLE").Value) & " WHERE " & fldName & " = 'TRUE' AND CUSTOMERID = " & cust_ID
+                                            ' Runs the command built on the previous line: the
+                                            ' SYSID of the customer's default address. The address row's
                                             ' EMAIL becomes the recipient for this customer.
                                             sqlStr = "SELECT EMAIL FROM S3CUSTOMERADDRESSES WHERE SYSID = " & s3GBCode.FixNullInt(myCMD.ExecuteScalar)
                                             myCMD.CommandText = sqlStr
@@ -169,6 +169,7 @@ Partial Public Class frmNewCampaign
                                 rsParams.Close()
                             End If
                         Catch ex As Exception
+                            If rsParams.State <> ADODB.ObjectStateEnum.adStateClosed Then rsParams.Close()
                         End Try
                         ' MoveNext sits outside the Try, so a failure for one customer skips only
                         ' that customer and the loop still advances.
