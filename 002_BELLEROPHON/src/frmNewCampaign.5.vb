@@ -31,8 +31,8 @@ Partial Public Class frmNewCampaign
 
             sSQL = "SELECT     agCAMPAIGNS.sCampaignName, agCAMPAIGNS.dStartDate, agCAMPAIGNS.dEndDate, agCAMPAIGNS.bAutoStart, agTASKADMIN.sTaskName, agTASKADMIN.taskDocument, "
             sSQL &= " agTASKADMIN.documentName, agTASKADMIN_1.sTaskName AS CustTaskName"
-            sSQL &= " FROM         agCAMPAIGNS INNER JOIN"
-            sSQL &= " agTASKADMIN ON agCAMPAIGNS.SYSTASKID = agTASKADMIN.sysTaskAdmin INNER JOIN"
+            sSQL &= " FROM         agCAMPAIGNS LEFT OUTER JOIN"
+            sSQL &= " agTASKADMIN ON agCAMPAIGNS.SYSTASKID = agTASKADMIN.sysTaskAdmin LEFT OUTER JOIN"
             sSQL &= " agTASKADMIN AS agTASKADMIN_1 ON agCAMPAIGNS.SYSCUSTTASKID = agTASKADMIN_1.sysTaskAdmin"
             sSQL &= " WHERE sysCampaignID = " & campID
 
@@ -44,8 +44,8 @@ Partial Public Class frmNewCampaign
                 myRS.MoveFirst()
 
                 ' Every returned row overwrites the same fields, so the last row wins, and the
-                ' history reloads once per row. The inner joins return no rows when either task is
-                ' missing from agTASKADMIN, and then the fields keep their previous values.
+                ' history reloads once per row. A task missing from agTASKADMIN comes back as a
+                ' null task name, which leaves nothing selected in its list.
                 Do Until myRS.EOF
                     txtCampName.Text = myRS.Fields("sCampaignName").Value
                     dtCampStart.DateTime = myRS.Fields("dStartDate").Value
@@ -202,8 +202,7 @@ Partial Public Class frmNewCampaign
             selectedRow = grdViewCampaigns.FocusedRowHandle
         End If
 
-        ' With an empty grid, campaignID keeps its earlier value and getCampInfo reloads that
-        ' campaign.
+        ' With an empty grid nothing is loaded and the buttons are left as they are.
         If grdViewCampaigns.RowCount > 0 Then
 
             'grab the data from the focused row
@@ -213,6 +212,8 @@ Partial Public Class frmNewCampaign
             selectedRow = grdViewCampaigns.FocusedRowHandle
             campaignID = FixNullInt(aRow("sysCampaignID"))
 
+        Else
+            Exit Sub
         End If
 
         getCampInfo(campaignID, selectedRow)
