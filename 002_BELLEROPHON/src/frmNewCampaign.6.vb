@@ -184,7 +184,9 @@ Partial Public Class frmNewCampaign
                 Try
                     myCMD.ExecuteScalar()
                 Catch ex As Exception
+                    Cursor.Current = Cursors.Arrow
                     cMsgBoxOK("OK", "There has been an error adding the customer(s) to the campaign.", "Error", True, True)
+                    Exit Sub
                 End Try
                 If campStart = True Then
                     startCampaign(0)
