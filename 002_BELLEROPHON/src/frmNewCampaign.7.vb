@@ -154,7 +154,7 @@ Partial Public Class frmNewCampaign
             End If
             If s3GBCode.GetID("SYSTASKADMIN", "AGTASKADMIN", "STASKNAME = " & "'" & SqlText(lbCampTasks.SelectedValue) & "'", myDad) <> rs1.Fields("SYSTASKID").Value Then
                 bCampTaskChange = True
-                sCampTaskChange = "Customer campaign task changed from " & s3GBCode.GetText("sTaskName", "agTASKADMIN", "sysTASKADMIN = " & rs1.Fields("SYSTASKID").Value, myDad)
+                sCampTaskChange = "Campaign task changed from " & s3GBCode.GetText("sTaskName", "agTASKADMIN", "sysTASKADMIN = " & rs1.Fields("SYSTASKID").Value, myDad)
                 sCampTaskChange &= " to " & lbCampTasks.SelectedValue
             Else
                 bCampTaskChange = False
@@ -185,27 +185,23 @@ Partial Public Class frmNewCampaign
                 sEndDateChange = ""
             End If
 
-            ' A stored null counts as not auto-starting. The event row is added or removed here at
-            ' once, not with the UPDATE.
+            ' A stored null counts as not auto-starting. The event row is added or removed after
+            ' the UPDATE succeeds.
             If chAutoStart.Checked <> s3GBCode.FixNullBool(rs1.Fields("bAutoStart").Value) Then
 
                 If chAutoStart.Checked Then
                     sAutoStartChange = "Campaign now set to auto start."
-                    myCMD.CommandText = "INSERT INTO AGEVENTACTION(SYSEVENTACTION, IEVENTID, ICUSTID, DDATETIME, IORDERID, IPOID) VALUES "
-                    ' The auto-start event is dated on the campaign start date, with no customer,
-                    ' order or PO.
-                    myCMD.CommandText &= " (" & s3GBCode.GetNewSeed(myDad) & ", " & campid & ", 0, '" & Format(dtCampStart.DateTime, "MM/dd/yyyy") & "', 0,0)"
-                    myCMD.ExecuteScalar()
                     bAutoStartChange = True
                 Else
                     sAutoStartChange = "Campaign no longer set to auto start."
-                    myCMD.CommandText = "DELETE FROM AGEVENTACTION WHERE IEVENTID = " & campid
-                    myCMD.ExecuteScalar()
                     bAutoStartChange = True
 
 
                 End If
 
+            Else
+                bAutoStartChange = False
+                sAutoStartChange = ""
             End If
 
         End If
@@ -233,6 +229,18 @@ Partial Public Class frmNewCampaign
 
                 myCMD.CommandText = sqlstr
                 myCMD.ExecuteScalar()
+                If bAutoStartChange Then
+                    If chAutoStart.Checked Then
+                        myCMD.CommandText = "INSERT INTO AGEVENTACTION(SYSEVENTACTION, IEVENTID, ICUSTID, DDATETIME, IORDERID, IPOID) VALUES "
+                        ' The auto-start event is dated on the campaign start date, with no customer,
+                        ' order or PO.
+                        myCMD.CommandText &= " (" & s3GBCode.GetNewSeed(myDad) & ", " & campaignID & ", 0, '" & Format(dtCampStart.DateTime, "MM/dd/yyyy") & "', 0,0)"
+                        myCMD.ExecuteScalar()
+                    Else
+                        myCMD.CommandText = "DELETE FROM AGEVENTACTION WHERE IEVENTID = " & campaignID
+                        myCMD.ExecuteScalar()
+                    End If
+                End If
                 lblMessage.Text = Environment.NewLine
                 sqlHistory = ""
                 Dim historyCMD As OleDbCommand = New OleDbCommand
