@@ -142,7 +142,7 @@ Partial Public Class frmNewCampaign
     Private Sub grdViewCampaigns_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grdViewCampaigns.FocusedRowChanged
 
     End Sub
-    Private Sub txtFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilter.KeyDown
+    Private Sub txtFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFilter.KeyUp
         ' Quotes are doubled so a name such as O'Neil becomes O''Neil and stays inside the filter
         ' literal.
         Me.grdViewCampaigns.ActiveFilterString = "Title like '%" & Replace(txtFilter.Text, "'", "''") & "%'"
@@ -278,7 +278,7 @@ Partial Public Class frmNewCampaign
                                             Case "invoice"
                                                 addrFLD = "defINVOICE"
                                         End Select
-                                        tempCMD.CommandText = "SELECT " & tempRS2.Fields("SACTFIELDNAME").Value & " FROM " & _
+                                        tempCMD.CommandText = "SELECT SYSID FROM " & _
                                             tempRS2.Fields("SFIELDTABLE").Value & " WHERE " & addrFLD & " = 'TRUE' AND CUSTOMERID = " & cusID
                                         'get the email seperately and store it so it can be sent seperately
                                         tableSQLstr = "SELECT EMAIL FROM S3CUSTOMERADDRESSES WHERE SYSID = " & _
@@ -307,7 +307,7 @@ Partial Public Class frmNewCampaign
                                     ' When no address parameter supplied an e-mail, the address is
                                     ' looked up separately.
                                     If toAddr = "" Then
-                                        toAddr = GetText("EMAIL", "S3CUSTOMERADDRESSES", "SYSID= " & cusID, myDad)
+                                        toAddr = GetText("EMAIL", "S3CUSTOMERADDRESSES", "CUSTOMERID= " & cusID, myDad)
                                     End If
                                     Try
                                         ' One e-mail is sent per customer, each with that
@@ -344,7 +344,8 @@ Partial Public Class frmNewCampaign
                             getCampaigns(campaignID, False)
                         End If
                     Catch ex As Exception
-
+                        If tempRS2.State <> ADODB.ObjectStateEnum.adStateClosed Then tempRS2.Close()
+                        cMsgBoxOK("OK", "An email could not be sent to a customer in campaign " & txtCampName.Text & ". " & ex.Message, "Email Not Sent", True, True)
                     End Try
                     ' MoveNext sits outside the per-customer Try, so an error for one customer
                     ' moves on to the next customer instead of ending the run.
