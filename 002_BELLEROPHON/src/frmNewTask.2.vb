@@ -224,6 +224,7 @@ Partial Public Class frmNewTask
             End While
 
         End If
+        myRS.Close()
         Cursor.Current = System.Windows.Forms.Cursors.Arrow
 
     End Sub
@@ -239,10 +240,9 @@ Partial Public Class frmNewTask
 
         myRS = New Recordset
         myComp = value
-        ' An empty value switches to LIKE '%%', which matches every row with a non-null column, so
-        ' the first such row's idField is returned instead of nothing.
+        ' An empty value is matched exactly, so a row is returned only when its column is empty.
         If value.Length = 0 Then
-            mySQL = "Select " & idField & " from " & table & " where " & column & " like '%" & Replace(myComp, "'", "''") & "%'"
+            mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
         Else
             mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
         End If
@@ -250,10 +250,12 @@ Partial Public Class frmNewTask
         myRS.Open(mySQL)
         If Not myRS.EOF Then
             myRS.MoveFirst()
-            Return myRS.Fields(idField).Value
+            lookupID = myRS.Fields(idField).Value
         Else
-            Return ""
+            lookupID = ""
         End If
+        myRS.Close()
+        Return lookupID
 
 
     End Function
@@ -283,17 +285,19 @@ Partial Public Class frmNewTask
         dReader = myCmd.ExecuteReader
 
         If dReader.HasRows Then
-            Return True
+            checkTaskName = True
         Else
-            Return False
+            checkTaskName = False
         End If
+        dReader.Close()
+        Return checkTaskName
     End Function
 
     Function getID(ByVal table As String, ByVal column As String, ByVal value As String, ByVal idField As String) As Integer
         Dim myRS As New Recordset
         Dim mySQL As String
 
-        ' As in lookupID, an empty value matches any row with a non-null column instead of none.
+        ' An empty value matches any row with a non-null column instead of none.
         If value.Length = 0 Then
             mySQL = "Select " & idField & " from " & table & " where " & column & " like '%" & Replace(value, "'", "''") & "%'"
         Else
@@ -304,11 +308,13 @@ Partial Public Class frmNewTask
         myRS.Open(mySQL)
         ' Zero is returned when no row matches.
         If myRS.EOF Then
-            Return 0
+            getID = 0
         Else
             myRS.MoveFirst()
-            Return myRS.Fields(idField).Value
+            getID = myRS.Fields(idField).Value
         End If
+        myRS.Close()
+        Return getID
 
     End Function
 
