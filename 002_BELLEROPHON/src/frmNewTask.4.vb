@@ -28,7 +28,7 @@ Partial Public Class frmNewTask
         ElseIf lsbTaskType.SelectedValue = "" Then
             s3GBCode.cMsgBoxOK("OK", "You haven't selected the type for this task", "Role Error", True, True)
             noErr = True
-        ElseIf lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.SelectedText = "Send Email" And myDialog.FileName = "" And docName = "" Then
+        ElseIf lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.Text = "Send Email" And myDialog.FileName = "" And docName = "" Then
             s3GBCode.cMsgBoxOK("OK", "You haven't selected the document for this task", "Role Error", True, True)
             noErr = True
         End If
@@ -94,14 +94,14 @@ Partial Public Class frmNewTask
                 Dim ID As Integer = GetNewSeed(myDad)
 
                 Dim mySQLt As String = "INSERT INTO agTASKADMIN(sysTaskAdmin, STASKNAME, sTaskType, ITIMECONSTRAINT, SDESC, iParentSuccess, iChildSuccess, iParentFailure, iChildFailure, iRoleID, startDelay, remindHours, succInhAssignee, failInhAssignee, URL, taskDisabled, bEmail"
-                If lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.SelectedText = "Send Email" Then
+                If lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.Text = "Send Email" Then
                     mySQLt &= ", taskAction, documentName, sysDocID"
                 End If
                 mySQLt &= " ) VALUES ("
                 mySQLt = mySQLt & ID.ToString & ",'" & s3GBCode.CheckString(txtTaskName.Text) & "', '" & lsbTaskType.SelectedValue & "', ?, '" & s3GBCode.CheckString(txtTaskDesc.Text) & "', " & ParSuc & "," & ChiSuc & "," & ParFail & "," & ChiFail & ", " & RoleID & ", ?, " & rTime & ", '" & succInhAssignee & "', '" & failInhAssignee & "', '" & Replace(TextEdit5.Text, "'", "''") & "', '" & CheckEdit3.CheckState & "', '" & chEmail.CheckState & "'"
 
-                If lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.SelectedText = "Send Email" Then
-                    mySQLt = mySQLt & ", '" & cbTaskAction.SelectedText & "', '" & Replace(docName, "'", "''") & "', " & docID
+                If lsbTaskType.SelectedValue = "Campaign" And cbTaskAction.Text = "Send Email" Then
+                    mySQLt = mySQLt & ", '" & cbTaskAction.Text & "', '" & Replace(docName, "'", "''") & "', " & docID
                 End If
                 mySQLt = mySQLt & ")"
 
@@ -167,7 +167,9 @@ Partial Public Class frmNewTask
 
                 Catch Exc As Exception
                     lblMessage.ForeColor = Color.Red
-                    lblMessage.Text = "The task '" & txtTaskName.Text.ToUpper & "' has NOT been added into the database."
+                    lblMessage.Text = "The task '" & txtTaskName.Text.ToUpper & "' has NOT been added into the database. " & Exc.Message
+                    Cursor.Current = Cursors.Arrow
+                    Exit Sub
 
                 End Try
                 If ParSuc + ChiSuc + ParFail + ChiFail > 0 Then
