@@ -56,6 +56,7 @@ Partial Public Class frmNewTask
                     .MoveNext()
                 Loop
             End If
+            .Close()
         End With
 
 
@@ -83,6 +84,7 @@ Partial Public Class frmNewTask
         ' On the first item the new index is -1, so Insert throws. The Catch then puts the item
         ' back where it was.
         Dim newIndex As Integer = intIndex - 1
+        If intIndex < 0 Then Exit Sub
         Try
             lbTasks.Items.Remove(strTaskName)
             lbTasks.Items.Insert(newIndex, strTaskName)
@@ -99,6 +101,7 @@ Partial Public Class frmNewTask
         ' On the last item the new index is one past the shortened list, so Insert throws and the
         ' Catch restores the item.
         Dim newIndex As Integer = intIndex + 1
+        If intIndex < 0 Then Exit Sub
         Try
             lbTasks.Items.Remove(strTaskName)
             lbTasks.Items.Insert(newIndex, strTaskName)
@@ -237,6 +240,7 @@ Partial Public Class frmNewTask
             Else
                 TextEdit4.Text = "NONE"
             End If
+            .Close()
 
 
         End With
