@@ -604,8 +604,8 @@ Public Class frmPDASetup
 
     ''' <summary>
     ''' Swaps the focused screen with its neighbour, then rewrites iORDER for every row as its grid
-    ''' position plus one. This relies on the grid being sorted by iORDER and on the values running
-    ''' 1, 2, 3 without gaps, so the neighbour's value is exactly one away. Example: orders 1,2,3
+    ''' position plus one. This relies on the grid being sorted by iORDER; the neighbour's value is
+    ''' read from the adjacent row, so gaps in the values are closed. Example: orders 1,2,3
     ''' with the second row focused and bUp True give iNewOrder 2 and iOrder 1. Row 0 becomes 2, row
     ''' 1 becomes 1, and row 2 stays 3.
     ''' </summary>
@@ -617,9 +617,9 @@ Public Class frmPDASetup
         Dim myComm As New OleDb.OleDbCommand
         myComm.Connection = myDad.myOleConnection
         If bUp = True Then
-            iOrder = iOrder - 1
+            iOrder = CType(gvUserPDAScreens.GetRowCellValue(gvUserPDAScreens.FocusedRowHandle - 1, "iORDER"), Int16)
         Else
-            iOrder = iOrder + 1
+            iOrder = CType(gvUserPDAScreens.GetRowCellValue(gvUserPDAScreens.FocusedRowHandle + 1, "iORDER"), Int16)
         End If
         ' Each row gets its own UPDATE. A failure on one row is reported and the loop carries on,
         ' so the stored order can be left partly rewritten.
@@ -632,10 +632,14 @@ Public Class frmPDASetup
                     iNewin = iNewin - 1
                 End If
             End If
-            ' This test comes after the neighbour test, so the focused row always ends up with the
-            ' neighbour's old value.
+            ' This test comes after the neighbour test, so the focused row always ends up in the
+            ' neighbour's position.
             If gvUserPDAScreens.GetRowCellValue(i, "iORDER") = iNewOrder Then
-                iNewin = iOrder
+                If bUp = True Then
+                    iNewin = i
+                Else
+                    iNewin = i + 2
+                End If
             End If
 
             sQuery = "UPDATE agPDASCREENSUSER SET iORDER = " & iNewin.ToString & " WHERE SYSPDASCREENSUSER=" & gvUserPDAScreens.GetRowCellValue(i, "ID").ToString
@@ -876,6 +880,7 @@ Public Class frmPDASetup
             gvPDAUsers.Columns("ID").Visible = False
             gvPDAUsers.Columns("User").Width = 100
             gvPDAUsers.Columns("Tick").Width = 30
+            gvPDAUsers.Columns("User").OptionsColumn.AllowEdit = False
 
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error populating the PDA users list.", "Error", False, False)
