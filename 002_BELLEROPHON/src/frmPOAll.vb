@@ -291,6 +291,7 @@ Public Class frmPOAll
             Dim bAllAuth As Boolean
             Dim bAllOrd As Boolean
             Dim bAllRec As Boolean
+            Dim bAnyRec As Boolean
             Dim bAllReq As Boolean
             Dim bAllPart As Boolean
             Dim myAuth As String
@@ -310,6 +311,7 @@ Public Class frmPOAll
             rsPOLines.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
             lviewItems.Clear()
             POItemHeadings()
+            bAllRec = rsPOLines.RecordCount > 0
             For i As Integer = 0 To rsPOLines.RecordCount - 1
 
                 myAuth = rsPOLines.Fields("pAUTH").Value
@@ -368,7 +370,9 @@ Public Class frmPOAll
                     bAllOrd = True
                 End If
                 If rsPOLines.Fields("pSTATUS").Value = "REC" Then
-                    bAllRec = True
+                    bAnyRec = True
+                Else
+                    bAllRec = False
                 End If
                 If rsPOLines.Fields("pSTATUS").Value = "PGR" Then
                     bAllPart = True
@@ -383,6 +387,9 @@ Public Class frmPOAll
                 End If
                 rsPOLines.MoveNext()
             Next
+            If bAnyRec = True And bAllRec = False Then
+                bAllPart = True
+            End If
             If bAllReq = True Then
                 ColourToUse = Color.Red
                 lblPOMainHeading.Text = "P.O. Main Details (Required)"
@@ -495,18 +502,18 @@ Public Class frmPOAll
                     myComm.Connection = myDad.myOleConnection
                     myComm.ExecuteScalar()
 
+                    Try
+                        UnSetLevels(lblOrderNo.Text, "pPONO=" & lblOrderNo.Text & " AND ISNULL(pSTATUS,'')<>'AUT'")
+                    Catch Ex As Exception
+                        cMsgBoxOK("Ok", "There was an Error trying to Un-set the Levels.", "Error", False, False)
+                    End Try
+
                     SQL = "UPDATE s3POLINE SET pSTATUS='AUT',"
                     SQL = SQL & "pSTATUSDATE='" & Format(Now(), "MM/dd/yyyy HH:mm") & "'"
                     SQL = SQL & " WHERE pPONO='" & lblOrderNo.Text & "'"
                     myComm.CommandText = SQL
                     myComm.Connection = myDad.myOleConnection
                     myComm.ExecuteScalar()
-
-                    Try
-                        UnSetLevels(lblOrderNo.Text, "pPONO=" & lblOrderNo.Text)
-                    Catch Ex As Exception
-                        cMsgBoxOK("Ok", "There was an Error trying to Un-set the Levels.", "Error", False, False)
-                    End Try
 
                     lblOrderStatus.ForeColor = Color.Black
                     lblOrderStatus.BackColor = Color.Red
@@ -555,6 +562,7 @@ Public Class frmPOAll
         'We want to get the Product Code then check to see if the item is In the P.O. 1st, then work out the import/exports and adjust accordingly.
         rsImportExport.ActiveConnection = myDad.myConnection
 
+        Try
         SQL = "SELECT * FROM s3POLINE WHERE " & mySQL
         rsPOLine.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         If rsPOLine.RecordCount > 0 Then
@@ -563,6 +571,7 @@ Public Class frmPOAll
             Do While rsPOLine.EOF = False
                 SQL = "SELECT TOP 1 * FROM s3STOCKRANGECOSTING WHERE SYSID=" & FixNullInt(rsPOLine.Fields("pSTOCKCRANGECOSTID").Value).ToString
                 rsCosting.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+                If rsCosting.EOF = False Then
 
                 rsImportExport.Open("SELECT * FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & rsCosting.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & rsCosting.Fields("sRANGEID").Value.ToString, , ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
                 If rsImportExport.EOF = False Then
@@ -586,6 +595,16 @@ Public Class frmPOAll
                     lQtyUnAllocatedOld = FixNullInt(rsImportExport.Fields("SUNALLOCATED").Value)
                     lQtyUnAllocatedNew = lQtyUnAllocatedOld
 
+                Else
+                    iOnHandOld = 0
+                    iOnHandNew = 0
+                    iAllocatedOld = 0
+                    iAllocatedNew = 0
+                    iOnOrderOld = 0
+                    iOnOrderNew = 0
+                    lQtyUnAllocatedOld = 0
+                    lQtyUnAllocatedNew = 0
+                    lQTY = FixNullInt(rsPOLine.Fields("pQTY").Value)
                 End If
                 rsImportExport.Close()
 
@@ -610,13 +629,18 @@ Public Class frmPOAll
 
                 logTransaction(rsCosting.Fields("sSTOCKID").Value, rsCosting.Fields("sRANGEID").Value, lTransID, myDad, myPONO, iOnHandOld, iOnHandNew, iAllocatedOld, iAllocatedNew, iOnOrderOld, iOnOrderNew, lQtyUnAllocatedOld, lQtyUnAllocatedNew, lQTY, "")
 
+                End If
                 rsCosting.Close()
 
                 rsPOLine.MoveNext()
             Loop
 
         End If
-        rsPOLine.Close()
+        Finally
+            If rsImportExport.State <> ObjectStateEnum.adStateClosed Then rsImportExport.Close()
+            If rsCosting.State <> ObjectStateEnum.adStateClosed Then rsCosting.Close()
+            If rsPOLine.State <> ObjectStateEnum.adStateClosed Then rsPOLine.Close()
+        End Try
 
     End Sub
     Private Sub txtFindPO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFindPO.TextChanged
