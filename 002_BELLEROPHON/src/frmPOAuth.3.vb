@@ -89,17 +89,18 @@ Partial Public Class frmPOAuth
         mySQLQuery = "SELECT PASSWORD FROM s3USER WHERE SYSID='" & Str(myDad.UserId) & "'"
         myRecordSet.Open(mySQLQuery, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         myPW = Decrypt(myRecordSet.Fields("PASSWORD").Value)
+        myRecordSet.Close()
         ' The first position is drawn from the first half of the password. For 8 characters, (8 +
         ' 1) \ 2 = 4, so it is one of positions 1 to 4. Positions are 1-based to suit Mid.
         myFirstRandom = RandomBelow((Len(myPW) + 1) \ 2) + 1
         ' The second position must come after the halfway point. CInt rounds halves to even, so 7
         ' characters give CInt(3.5) = 4 (positions 5 to 7) and 9 characters give CInt(4.5) = 4
         ' (positions 5 to 9). With 9 characters the first position can also be 5, which is why the
-        ' loop also requires the two to differ. The loop can only finish when the password has at
-        ' least two characters.
+        ' loop also requires the two to differ. With fewer than two characters the loop finishes at
+        ' once and both positions are 1.
         Do
             mySecondRandom = RandomBelow(Len(myPW)) + 1
-        Loop Until mySecondRandom <> myFirstRandom And mySecondRandom > CInt(Len(myPW) / 2)
+        Loop Until Len(myPW) < 2 Or (mySecondRandom <> myFirstRandom And mySecondRandom > CInt(Len(myPW) / 2))
         myPassChar1 = Mid(myPW, myFirstRandom, 1)
         myPassChar2 = Mid(myPW, mySecondRandom, 1)
         ' The labels show positions, never the letters. The letters stay in myPassChar1 and
@@ -216,7 +217,7 @@ Partial Public Class frmPOAuth
         Dim myRecordSet As New ADODB.Recordset
 
         ' Dropping the time of day keeps today inside a period whose end date is today.
-        myDate = Format(Now, "dd/MM/yyyy")
+        myDate = Now.Date
         Dim mySQLQuery As String
         mySQLQuery = "SELECT * FROM s3ACCOUNTPERIODS"
         myRecordSet.Open(mySQLQuery, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
