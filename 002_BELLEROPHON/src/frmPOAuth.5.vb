@@ -101,7 +101,7 @@ Partial Public Class frmPOAuth
                         Me.lviewItems.BackColor = Color.Honeydew
                     End If
 
-                    Me.rbNotAuth.Enabled = True
+                    Me.rbNotAuth.Enabled = myEditMode
                 Else
                     cMsgBoxOK("OK", "The letters entered are not valid. Edit mode Aborted.", "Security Error")
                 End If
@@ -191,8 +191,9 @@ Partial Public Class frmPOAuth
             myCommand.Connection = conn.myOleConnection
             myCommand.ExecuteScalar()
         Catch ex As Exception
-            ' A failed update is reported, but the label and refresh steps below still run.
+            ' A failed update is reported, and the label and refresh steps below are skipped.
             cMsgBoxOK("Ok", "Error Updating P.O. Main Authorisation.", "Error")
+            Exit Sub
         End Try
 
         If myAuth = "Y" Then
