@@ -172,6 +172,7 @@ Partial Public Class frmPOCollation
                     End If
                 Next
             Next
+            Dim myTotalsShown As Boolean = False
             For loopint = 0 To arrCOMMSUPPLIERS.GetUpperBound(0)
                 mySummaryItem = New ListViewItem(arrCOMMSUPPLIERS(loopint).SUPPNAME)
                 myItemVATTotal = 0
@@ -185,9 +186,10 @@ Partial Public Class frmPOCollation
                     mySummaryItem.SubItems.Add(Format(myItemVATTotal, "0.00"))
                     mySummaryItem.SubItems.Add(Format(arrCOMMSUPPLIERS(loopint).TOTAL + myItemVATTotal, "0.00"))
                     ' The quantity and money totals for the whole list are written only onto the
-                    ' row at index 0. Other rows get blanks in those places so SUPPID stays in the
+                    ' first row added. Other rows get blanks in those places so SUPPID stays in the
                     ' same column on every row.
-                    If loopint = 0 Then
+                    If myTotalsShown = False Then
+                        myTotalsShown = True
                         mySummaryItem.SubItems.Add("")
                         mySummaryItem.SubItems.Add(CStr(myQty))
                         mySummaryItem.SubItems.Add(Format(myTotal, "0.00"))
@@ -388,6 +390,7 @@ Partial Public Class frmPOCollation
                     End If
                 Next
             Next
+            Dim myTotalsShown As Boolean = False
             For loopint = 0 To arrRETSUPPLIERS.GetUpperBound(0)
                 mySummaryItem = New ListViewItem(arrRETSUPPLIERS(loopint).SUPPNAME)
                 myItemVATTotal = 0
@@ -398,7 +401,8 @@ Partial Public Class frmPOCollation
                     mySummaryItem.SubItems.Add(Format(myItemVATTotal, "0.00"))
                     mySummaryItem.SubItems.Add(Format(arrRETSUPPLIERS(loopint).TOTAL + myItemVATTotal, "0.00"))
 
-                    If loopint = 0 Then
+                    If myTotalsShown = False Then
+                        myTotalsShown = True
                         mySummaryItem.SubItems.Add("")
                         mySummaryItem.SubItems.Add(CStr(myQty))
                         mySummaryItem.SubItems.Add(Format(myTotal, "0.00"))
