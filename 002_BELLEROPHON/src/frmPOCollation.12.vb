@@ -167,9 +167,9 @@ Partial Public Class frmPOCollation
     ''' The myText parameter hides the form's myText TextBox field inside this method.
     ''' </summary>
     Private Sub SendPOAlert(ByVal myUserID As Long, ByVal myText As String)
+        Dim myRS As New ADODB.Recordset
         Try
             Dim mySQL As String = ""
-            Dim myRS As New ADODB.Recordset
             ' Finds every authoriser linked, through s3PURCHASINGPOWER and s3PURCHASINGAUTH, to
             ' the staff member with this user ID. Each row yields one alert to pUSERID.
             mySQL = "SELECT s3PURCHASINGAUTH.pUSERID, s3PURCHASINGAUTH.pPOWERID, s3STAFF.FORENAME, s3STAFF.SURNAME, s3STAFF_1.FORENAME AS AUTHFORENAME, " & _
@@ -196,6 +196,7 @@ Partial Public Class frmPOCollation
             End If
             myRS.Close()
         Catch ex As Exception
+            If myRS.State = ADODB.ObjectStateEnum.adStateOpen Then myRS.Close()
             s3GBCode.cMsgBoxOK("Ok", "There was an Error sending the System Alert Message.", "Error", False, False)
         End Try
     End Sub
