@@ -166,6 +166,8 @@ Partial Public Class frmPOCollation
             pAppls.Visible = False
             s3GBCode.cMsgBoxOK("Ok", "No Appliances/Sink & Taps were found for this Order.", "Not Found", False, False)
         End If
+        myRecordset.Close()
+        myRecordset = Nothing
 
     End Sub
     Private Sub btnCloseAppls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
