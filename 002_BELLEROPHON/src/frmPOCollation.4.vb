@@ -203,6 +203,7 @@ Partial Public Class frmPOCollation
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Populating the Orders List.", "Error", False, False)
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
         End Try
     End Sub
 
