@@ -271,7 +271,7 @@ Partial Public Class frmPOCollation
                 ' MoveFirst throws on an empty recordset and the bare Catch swallows it. An order
                 ' with no unexploded lines still reaches SaveTempPo, GroupItems and ShowSummary
                 ' with empty lists. An error outside the inner Try, such as CInt on a null QTY,
-                ' also ends the loop silently and skips the remaining lines.
+                ' goes to the outer Catch, and no saving, grouping or summary step runs.
                 rsItems.MoveFirst()
                 Dim rsTemp As New Recordset
                 rsItems.MoveFirst()
@@ -316,7 +316,7 @@ Partial Public Class frmPOCollation
 
                     rsItems.MoveNext()
                 Loop
-            Catch
+            Catch When rsItems.BOF AndAlso rsItems.EOF
             End Try
             rsItems.Close()
 
@@ -328,6 +328,7 @@ Partial Public Class frmPOCollation
             ShowSummary(allgroupedlines, isinstore)
 
         Catch ex As Exception
+            If rsItems.State = ObjectStateEnum.adStateOpen Then rsItems.Close()
             cMsgBoxBig("Ok", "Cancel", "Error Retrieving the Item Information. " & ex.ToString, "Error")
             Exit Try
         End Try
