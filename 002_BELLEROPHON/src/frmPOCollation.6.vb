@@ -195,6 +195,7 @@ Partial Public Class frmPOCollation
         End If
         If Not myNOITEMSFOUNDS Then
             Dim myLastSupp As String = ""
+            Dim myFirstSupp As Boolean = True
             ' Suppliers are told apart by SUPPNAME, not SUPPID, so two suppliers with the same
             ' name share one summary row. myLastSupp skips the scan when a line has the same
             ' supplier as the one just added.
@@ -202,9 +203,10 @@ Partial Public Class frmPOCollation
             For I = 0 To arrGROUPEDITEMS.GetUpperBound(0)
                 If arrGROUPEDITEMS(I).QTY > 0 Then
                     Dim myNewSuppier As Boolean = False
-                    If I = 0 Then
-                        arrSUPPLIERS(I).SUPPNAME = arrGROUPEDITEMS(I).SUPPNAME
-                        arrSUPPLIERS(I).SUPPID = arrGROUPEDITEMS(I).SUPPID
+                    If myFirstSupp Then
+                        myFirstSupp = False
+                        arrSUPPLIERS(0).SUPPNAME = arrGROUPEDITEMS(I).SUPPNAME
+                        arrSUPPLIERS(0).SUPPID = arrGROUPEDITEMS(I).SUPPID
                         myLastSupp = arrGROUPEDITEMS(I).SUPPNAME
                     Else
                         If Not myLastSupp = arrGROUPEDITEMS(I).SUPPNAME Then
@@ -313,16 +315,15 @@ Partial Public Class frmPOCollation
     End Sub
     ''' <summary>
     ''' Rounds any fractional value up to the next whole number by splitting its text form at the
-    ''' dot. For example, 2.3 gives InitVal 2, myRem 0.3 and myBuf 0.7, so the result is 2 + 0.3 +
+    ''' decimal separator. For example, 2.3 gives InitVal 2, myRem 0.3 and myBuf 0.7, so the result is 2 + 0.3 +
     ''' 0.7 = 3. Whole values come back unchanged.
     ''' </summary>
     Private Function RoundUp(ByVal myVal As Double) As Integer
         Dim Ans As Integer = 0
         Dim DotPos As Integer
-        DotPos = InStr(myVal.ToString, ".", CompareMethod.Text)
-        ' When ToString shows no dot, the value goes through CInt, which rounds to the nearest
-        ' even number rather than up. A culture that writes a comma as its decimal separator
-        ' therefore gives 2.3 -> 2.
+        DotPos = InStr(myVal.ToString, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, CompareMethod.Text)
+        ' When ToString shows no decimal separator, the value goes through CInt, which rounds to
+        ' the nearest even number rather than up.
         If Not DotPos = 0 Then
             Dim myRem As Double = CDbl(Mid(myVal.ToString, DotPos, Len(myVal.ToString)))
             Dim InitVal As Integer
@@ -390,6 +391,9 @@ Partial Public Class frmPOCollation
             cmd2.Connection = myCom.myOleConnection
             cmd2.ExecuteScalar()
         Next I
+        myCon.myOleConnection.Close()
+        myCon.myConnection.Close()
+        myCon.Dispose()
     End Sub
     Private Sub SaveTempCollatedPo(ByVal myCommOutlet As Boolean)
         Dim cmd2 As New OleDb.OleDbCommand
@@ -452,6 +456,9 @@ Partial Public Class frmPOCollation
                 cmd2.ExecuteScalar()
             Next I
         End If
+        myCon.myOleConnection.Close()
+        myCon.myConnection.Close()
+        myCon.Dispose()
 
     End Sub
     Private Sub UpdateTempPo(ByVal myCommOutlet As Boolean, ByVal myOldSuppID As String, ByVal myOldItemCode As String, ByVal myNewSuppID As String, ByVal myNewItemCode As String)
