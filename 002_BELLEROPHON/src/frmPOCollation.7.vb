@@ -18,9 +18,11 @@ Partial Public Class frmPOCollation
         Dim iNewRange As Long
         Dim sNotReq As String = ""
         iNewRange = myRangeID
+        Dim dQtyBackup As Double = myQty
         lst = GetMyParts(myStockID, myDad)
         For iCount = 0 To lst.Items.Count - 1
             myRangeID = iNewRange
+            myQty = dQtyBackup
             SQL = "SELECT s3BILLOFMATERIALS.bCHILD, s3BILLOFMATERIALS.bSTOCKID, s3STOCKDESCRIPTION.sOURCODE, "
             SQL &= "s3STOCKDESCRIPTION.sMADEIN, s3STOCKSUPPLIERS.sSUPPCODE, s3STOCKSUPPLIERS.sSUPPDESC, "
             SQL &= "s3STOCKSUPPLIERS.sRETAILCOST, s3STOCKSUPPLIERS.sCOMMCOST, s3STOCKSUPPLIERS.sLEADTIME, "
@@ -87,6 +89,7 @@ Partial Public Class frmPOCollation
                                 ' closes this worktop set.
                                 rs.Close()
                                 rs = rs1
+                                rs1 = New ADODB.Recordset
                                 If sHuh = "E" Then
                                 End If
                                 If sHuh = "L" Then
@@ -94,8 +97,8 @@ Partial Public Class frmPOCollation
                                     Dim lLength As Double = GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad)
                                     ' myQty is sLENGTH divided by sX in thousandths. For example,
                                     ' length 2.4 and sX 600 give 2.4 / 0.6 = 4. A zero sX gives a
-                                    ' non-finite quantity. The new myQty also carries into the
-                                    ' later parts in lst and into handle lookups.
+                                    ' non-finite quantity. The new myQty holds for this part only;
+                                    ' the next part starts again from the ordered quantity.
                                     myQty = lLength / (lHeight / 1000)
                                 End If
                                 If sHuh = "A" Then
@@ -106,6 +109,8 @@ Partial Public Class frmPOCollation
                                     ' length and sX only.
                                     myQty = lLength / (lHeight / 1000)
                                 End If
+                            Else
+                                rs1.Close()
                             End If
                         End If
                     End If
