@@ -21,8 +21,8 @@ Partial Public Class frmPOCollation
 	
 	''' <summary>
 	''' Adds myQty to allocated and myOnOrd to on-order stock for one stock item in one range. On an
-	''' MRP order (bMRPord) only on-order is raised. Any database error is swallowed, so a failed
-	''' update leaves no trace.
+	''' MRP order (bMRPord) only on-order is raised. Any database error is caught, and a failed
+	''' update is reported to the user.
 	''' </summary>
 	Private Sub SetAllocatedForItem(ByVal myStockID As String, ByVal myRangeID As String, ByVal myQty As Integer, ByVal myOnOrd As Integer)
 		Try
@@ -43,6 +43,7 @@ Partial Public Class frmPOCollation
 				myCMD.ExecuteScalar()
 			End With
 		Catch ex As Exception
+			cMsgBoxOK("Ok", "There was an Error Updating the Stock Levels.", "Error", False, False)
 		End Try
 	End Sub
 	
@@ -58,6 +59,7 @@ Partial Public Class frmPOCollation
 		Dim myChildren As New ListBox
 		Dim I As Integer = 0
 		Dim lBACKUP As Long = myRangeID
+		Dim dQTYBACKUP As Double = myQty
 		Dim myCRS As New Recordset
 		Dim isCarc As Boolean = False
 		myChildren = GetMyParts(myStockID, myDad)
@@ -79,6 +81,7 @@ Partial Public Class frmPOCollation
 			' A part found only in the iNOTREQ range switches myRangeID to iNOTREQ for that part
 			' alone, so it is put back here before each part.
 			myRangeID = lBACKUP
+			myQty = dQTYBACKUP
 			mySQL = "SELECT s3BILLOFMATERIALS.bCHILD, s3BILLOFMATERIALS.bSTOCKID, s3STOCKDESCRIPTION.sOURCODE, "
 			mySQL = mySQL & "s3STOCKDESCRIPTION.sMADEIN, s3STOCKSUPPLIERS.sSUPPCODE, s3STOCKSUPPLIERS.sSUPPDESC, "
 			mySQL = mySQL & "s3STOCKSUPPLIERS.sRETAILCOST, s3STOCKSUPPLIERS.sCOMMCOST, s3STOCKSUPPLIERS.sLEADTIME, "
@@ -130,8 +133,9 @@ Partial Public Class frmPOCollation
 							sSOLDBY = FixNull(myRs.Fields("sSOLDBY").Value)
 							myYEAR = GetID("sCARCASS", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString)
 							sCARCSQL = GetWorkTopSQL(myChildren.Items(I).ToString, myRangeID.ToString, myYEAR.ToString)
+							myCRS = New Recordset
 							myCRS.Open(sCARCSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
-							If myCRS.RecordCount > 0 Then isCarc = True
+							If myCRS.RecordCount > 0 Then isCarc = True Else myCRS.Close()
 							' From here the loop walks the worktop rows instead of the BOM rows,
 							' so the fields read below come from GetWorkTopSQL. isCarc stops this
 							' swap from running twice for one part.
