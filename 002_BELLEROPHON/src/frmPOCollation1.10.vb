@@ -229,9 +229,9 @@ Partial Public Class frmPOCollation1
                         End If
 
                         UpdateData("s3POCOLLATION", "POID", lngSigmaPONo.ToString, myClause)
-                        UpdateData("s3POCOLLATION", "ITEMORDERED", "'True'", myClause)
                         UpdateData("s3POCOLLATION", "USERIDORD", Str(myDad.UserId), myClause)
                         UpdateData("s3POCOLLATION", "DATETIMEORD", "'" & Format(Now(), "MM/dd/yyyy HH:mm:ss") & "'", myClause)
+                        UpdateData("s3POCOLLATION", "ITEMORDERED", "'True'", myClause)
 
                         If (Not bCollated And Not bContPO) Or (bCollated And bContPO) Then
                             'store details for XML creation
