@@ -15,15 +15,19 @@ Partial Public Class frmPOCollation1
         Dim oRs As New ADODB.Recordset
         Dim sSQL As String = ""
         Dim xtw As XmlTextWriter
+        Dim sXmlPath As String = ""
 
         Try
             ' If the plain file name cannot be opened, a ten-digit ddMMyyHHmm stamp is added to
             ' the name. For order "1234" the plain name is "ag1234.xml".
-            xtw = New XmlTextWriter(cnstFILEPATH & sFileName & ".xml", Nothing)
+            sXmlPath = cnstFILEPATH & sFileName & ".xml"
+            xtw = New XmlTextWriter(sXmlPath, Nothing)
         Catch ex As Exception
-            xtw = New XmlTextWriter(cnstFILEPATH & sFileName & "-" & Format(Now, "ddMMyyHHmm") & ".xml", Nothing)
+            sXmlPath = cnstFILEPATH & sFileName & "-" & Format(Now, "ddMMyyHHmm") & ".xml"
+            xtw = New XmlTextWriter(sXmlPath, Nothing)
         End Try
 
+        Try
         xtw.Formatting = Formatting.Indented
         xtw.WriteStartDocument()
 
@@ -112,9 +116,9 @@ Partial Public Class frmPOCollation1
             sContact = FixNullInt(oRs.Fields("sCONTACT").Value).ToString
             sDefRange = FixNullInt(oRs.Fields("sDEFRANGE").Value).ToString
             sDefColour = FixNullInt(oRs.Fields("sDEFCARC").Value).ToString
-            ' If no info row is found, DELDATE carries the default Date value instead of a real
-            ' date.
-            sOrdDate = CDate(oRs.Fields("sACTDATE").Value)
+            ' If no info row is found or its date is null, DELDATE carries the default Date value
+            ' instead of a real date.
+            If Not IsDBNull(oRs.Fields("sACTDATE").Value) Then sOrdDate = CDate(oRs.Fields("sACTDATE").Value)
             sCustRef = FixNull(oRs.Fields("sCUSTREF").Value)
         End If
         oRs.Close()
@@ -232,15 +236,19 @@ Partial Public Class frmPOCollation1
         xtw.WriteEndDocument()
         ' The writer must be closed before the file is attached, so that all the XML is flushed to
         ' disk.
-        xtw.Close()
+        Finally
+            If oRs.State = ADODB.ObjectStateEnum.adStateOpen Then oRs.Close()
+            xtw.Close()
+        End Try
 
         'Create the Attachment to send:
         Try
-            ' Any failure to attach or send ends the routine quietly, and the XML file stays on
+            ' Any failure to attach or send is reported to the user, and the XML file stays on
             ' disk.
-            Dim attAch As New Net.Mail.Attachment(cnstFILEPATH & sFileName & ".xml")
+            Dim attAch As New Net.Mail.Attachment(sXmlPath)
             SendEmail(cnstOrdersEmail, cnstOrdersEmail, "Bellerophon Internal XML Order File [B2BI]", "Bellerophon to Bellerophon XML Order File (INTERNAL)", False, attAch, "")
         Catch ex As Exception
+            cMsgBoxOK("Ok", "The XML Order File could not be sent: " & ex.Message, "Error", False, False)
             Exit Sub
         End Try
     End Sub
