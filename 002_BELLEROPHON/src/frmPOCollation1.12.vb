@@ -315,9 +315,9 @@ Partial Public Class frmPOCollation1
     ''' user has no such rows, no alert is sent and no message is shown.
     ''' </summary>
     Private Sub SendPOAlert(ByVal myUserID As Long, ByVal myText As String)
+        Dim myRs As New ADODB.Recordset
         Try
             Dim strSQL As String = ""
-            Dim myRs As New ADODB.Recordset
             Dim mySecID As Long
             Dim mystrText As String
             strSQL = "SELECT s3PURCHASINGAUTH.pUSERID, s3PURCHASINGAUTH.pPOWERID, " & _
@@ -344,6 +344,7 @@ Partial Public Class frmPOCollation1
         Catch ex As Exception
             ' Errors are reported but not rethrown, so the caller carries on refreshing the
             ' screen.
+            If myRs.State = ADODB.ObjectStateEnum.adStateOpen Then myRs.Close()
             cMsgBoxOK("Ok", "There was an Error sending the System Alert Message.", "Error", False, False)
         End Try
     End Sub
