@@ -338,15 +338,16 @@ Partial Public Class frmPOCollation1
         mySQL = mySQL & "ORDER BY s3SUPPLIERS.sCODE"
 
         myRecordset.Open(mySQL, myDad.myConnection, 1, -1)
+        Try
         lvMoreSupps.Items.Clear()
         If myRecordset.RecordCount > 0 Then
             myRecordset.MoveFirst()
             Do While Not myRecordset.EOF
                 Dim myIt As New ListViewItem
 
-                myIt.SubItems(0).Text = myRecordset.Fields("sCODE").Value
+                myIt.SubItems(0).Text = myRecordset.Fields("sCODE").Value.ToString
                 myIt.SubItems.Add("")
-                myIt.SubItems(1).Text = myRecordset.Fields("sCOMPANYNAME").Value
+                myIt.SubItems(1).Text = myRecordset.Fields("sCOMPANYNAME").Value.ToString
                 myIt.SubItems.Add("")
                 myIt.SubItems(2).Text = myRecordset.Fields("SUPPCODE").Value
                 myIt.SubItems.Add("")
@@ -369,7 +370,9 @@ Partial Public Class frmPOCollation1
                 myRecordset.MoveNext()
             Loop
         End If
-        myRecordset.Close()
+        Finally
+            myRecordset.Close()
+        End Try
         btnUseColl.Visible = False
         btnUseCont.Visible = False
         btnUse.Visible = True
@@ -379,7 +382,7 @@ Partial Public Class frmPOCollation1
         Try
             If dgSuppItems.SelectedRows.Count <> 0 Then
                 cmsSingleItems.Enabled = True
-                If dgSuppItems.SelectedRows(0).Cells(14).Value = "Y" And dgSuppItems.SelectedRows(0).Cells(12).Value <> "Y" Then
+                If Convert.ToString(dgSuppItems.SelectedRows(0).Cells(14).Value) = "Y" And Convert.ToString(dgSuppItems.SelectedRows(0).Cells(12).Value) <> "Y" Then
                     ViewOtherSuppliersToolStripMenuItem.Enabled = True
                 Else
                     ViewOtherSuppliersToolStripMenuItem.Enabled = False
