@@ -128,6 +128,7 @@ Partial Public Class frmPOCollation1
 
         ' A keyset cursor is used so that RecordCount returns the real row count.
         rsMore.Open(sMoreSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+        Try
 
         lvMoreSupps.Items.Clear()
 
@@ -137,17 +138,17 @@ Partial Public Class frmPOCollation1
                 Dim myVWitem As New ListViewItem
                 ' A new ListViewItem has only subitem 0, so each Add("") comes before the write to
                 ' the next index.
-                myVWitem.SubItems(0).Text = rsMore.Fields("sCODE").Value
+                myVWitem.SubItems(0).Text = rsMore.Fields("sCODE").Value.ToString
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(1).Text = rsMore.Fields("sCOMPANYNAME").Value
+                myVWitem.SubItems(1).Text = rsMore.Fields("sCOMPANYNAME").Value.ToString
                 myVWitem.SubItems.Add("")
                 myVWitem.SubItems(2).Text = rsMore.Fields("SUPPCODE").Value
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(3).Text = rsMore.Fields("SUPPDESC").Value
+                myVWitem.SubItems(3).Text = rsMore.Fields("SUPPDESC").Value.ToString
                 myVWitem.SubItems.Add("")
                 myVWitem.SubItems(4).Text = rsMore.Fields("PRICE").Value
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(5).Text = rsMore.Fields("LEADTIME").Value
+                myVWitem.SubItems(5).Text = rsMore.Fields("LEADTIME").Value.ToString
                 myVWitem.SubItems.Add("")
                 ' Subitems 6 and 8 stay empty. The positions must not shift, because
                 ' btnUseColl_Click reads SUPPID, BOMID and RANGECOSTID from subitems 7, 9 and 10.
@@ -164,7 +165,9 @@ Partial Public Class frmPOCollation1
                 rsMore.MoveNext()
             Loop
         End If
-        rsMore.Close()
+        Finally
+            rsMore.Close()
+        End Try
         ' Only btnUseColl is shown, so the choice is applied by the collated handler and not the
         ' contract one.
         btnUseColl.Visible = True
@@ -392,6 +395,7 @@ Partial Public Class frmPOCollation1
         sMoreSQL = sMoreSQL & "ORDER BY s3SUPPLIERS.sCODE"
 
         rsMore.Open(sMoreSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+        Try
 
         lvMoreSupps.Items.Clear()
 
@@ -399,17 +403,17 @@ Partial Public Class frmPOCollation1
             rsMore.MoveFirst()
             Do While Not rsMore.EOF
                 Dim myVWitem As New ListViewItem
-                myVWitem.SubItems(0).Text = rsMore.Fields("sCODE").Value
+                myVWitem.SubItems(0).Text = rsMore.Fields("sCODE").Value.ToString
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(1).Text = rsMore.Fields("sCOMPANYNAME").Value
+                myVWitem.SubItems(1).Text = rsMore.Fields("sCOMPANYNAME").Value.ToString
                 myVWitem.SubItems.Add("")
                 myVWitem.SubItems(2).Text = rsMore.Fields("SUPPCODE").Value
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(3).Text = rsMore.Fields("SUPPDESC").Value
+                myVWitem.SubItems(3).Text = rsMore.Fields("SUPPDESC").Value.ToString
                 myVWitem.SubItems.Add("")
                 myVWitem.SubItems(4).Text = rsMore.Fields("PRICE").Value
                 myVWitem.SubItems.Add("")
-                myVWitem.SubItems(5).Text = rsMore.Fields("LEADTIME").Value
+                myVWitem.SubItems(5).Text = rsMore.Fields("LEADTIME").Value.ToString
                 myVWitem.SubItems.Add("")
                 myVWitem.SubItems(6).Text = ""
                 myVWitem.SubItems.Add("")
@@ -424,7 +428,9 @@ Partial Public Class frmPOCollation1
                 rsMore.MoveNext()
             Loop
         End If
-        rsMore.Close()
+        Finally
+            rsMore.Close()
+        End Try
         ' Only btnUseCont is shown, so the choice goes to the contract handler.
         btnUseColl.Visible = False
         btnUseCont.Visible = True
