@@ -210,6 +210,7 @@ Partial Public Class frmPOCollation1
             ' Any failure ends in this one message, and the refresh button is still re-enabled by
             ' the caller.
             cMsgBoxOK("Ok", "Error Populating the Orders List.", "Error", False, False)
+            If orRST.State <> ObjectStateEnum.adStateClosed Then orRST.Close()
         End Try
 
     End Sub
@@ -218,16 +219,19 @@ Partial Public Class frmPOCollation1
         ' This counts order lines with no PO number (null or 0) that are not exploded and whose
         ' item has at least one bill-of-materials child with sMADEIN set to FALSE.
         SQL = "SELECT COUNT(SYSID) as ITEMS from s3ORDERDETAIL WHERE sORDERID='" & Replace(myOrderNo, "'", "''") & "' and (sPONO is null or sPONO =0) AND (ISNULL(sEXPLODED, 'False') = 'False') and (SELECT COUNT(bm.SYSID) from s3BILLOFMATERIALS bm INNER JOIN s3STOCKDESCRIPTION sd ON bm.bCHILD =sd.sSTOCKID WHERE bm.bSTOCKID=s3ORDERDETAIL.sITEM and sd.sMADEIN='FALSE')>0"
-        orRST.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
-        ' COUNT always returns one row, so the result is True only when that count is zero.
-        If orRST.RecordCount > 0 Then
-            If orRST.Fields("ITEMS").Value > 0 Then
-                bTrue = False
-            Else
-                bTrue = True
+        Try
+            orRST.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+            ' COUNT always returns one row, so the result is True only when that count is zero.
+            If orRST.RecordCount > 0 Then
+                If orRST.Fields("ITEMS").Value > 0 Then
+                    bTrue = False
+                Else
+                    bTrue = True
+                End If
             End If
-        End If
-        orRST.Close()
+        Finally
+            If orRST.State <> ObjectStateEnum.adStateClosed Then orRST.Close()
+        End Try
         Return bTrue
     End Function
     Private Sub CalcDTPs()
