@@ -114,10 +114,17 @@ Partial Public Class frmPOCollation1
                 rsData.MoveFirst()
                 Dim bNEXTREC As Boolean = False
                 Dim bFOUNDREC As Boolean = False
+                Dim bHASRANGE As Boolean = False
+
+                Do Until rsData.EOF
+                    If FixNullInt(rsData.Fields("sRANGEID").Value) = myItemRANGEID Then bHASRANGE = True
+                    rsData.MoveNext()
+                Loop
+                rsData.MoveFirst()
 
                 Do Until rsData.EOF
                     bFOUNDREC = False
-                    If rsData.RecordCount > 1 Then
+                    If rsData.RecordCount > 1 And bHASRANGE Then
                         If FixNullInt(rsData.Fields("sRANGEID").Value) <> myItemRANGEID Then
                             bFOUNDREC = True
                         End If
@@ -197,11 +204,16 @@ Partial Public Class frmPOCollation1
                                 If bSameSTOCK = True Then
                                     lItemCount = GetID("NEWQTY", "s3POCOLLATION", "ORDDETID=" & myItemSYSID & " AND STOCKSUPPID=" & rsData.Fields("STOCKSUPPID").Value.ToString)
 
-                                    myQty = lItemCount + FixNullInt(rsData.Fields("bQTY").Value) * FixNullDbl(myItemQTY)
-                                    myQtyFinal = lItemCount + FixNullInt(rsData.Fields("bQTY").Value) * FixNullDbl(myItemQTY)
+                                    myQty = lItemCount + myQty
+                                    myQtyFinal = lItemCount + myQtyFinal
 
-                                    lAllocQty = lItemCount + FixNullInt(rsData.Fields("bQTY").Value) * FixNullDbl(myItemQTY)
-                                    dTotalPrice += dItemPrice * (FixNullInt(rsData.Fields("bQTY").Value) * lItemCount)
+                                    lAllocQty = lItemCount + lAllocQty
+                                    If FixNullInt(rsData.Fields("sPACKSIZE").Value) > 0 Then
+                                        myQtyFinalX = myQtyFinal * FixNullInt(rsData.Fields("sPACKSIZE").Value)
+                                    Else
+                                        myQtyFinalX = myQtyFinal
+                                    End If
+                                    dTotalPrice = dItemPrice * myQtyFinalX
                                 End If
 
                                 UpdateData("s3POCOLLATION", "QTY", myQty.ToString, "ORDDETID=" & myItemSYSID & " AND STOCKSUPPID=" & rsData.Fields("STOCKSUPPID").Value.ToString)
