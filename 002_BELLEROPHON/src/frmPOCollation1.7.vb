@@ -331,6 +331,7 @@ Partial Public Class frmPOCollation1
                 myRS.MoveNext()
             Loop
             If myTOTQTY > 0 Then
+                myBtn.Text = "Buy Items"
                 myLV.Items(0).SubItems(6).Text = myTOTQTY
                 myLV.Items(0).SubItems(7).Text = Format(myTOTEX, "0.00")
                 myLV.Items(0).SubItems(8).Text = Format(myTOTVAT, "0.00")
