@@ -81,7 +81,8 @@ Partial Public Class frmPOCollation1
         mySQL = mySQL & "s3STOCKTYPES.sTYPECODE, s3STOCKRANGELEVELS.sCURRENT, s3STOCKRANGELEVELS.sALLOCATED, "
         mySQL = mySQL & "s3STOCKRANGELEVELS.sMAX, s3STOCKRANGELEVELS.sMIN, s3STOCKRANGELEVELS.sONORDER, "
         mySQL = mySQL & "s3STOCKRANGECOSTING.SYSID AS RANGECOSTID, s3STOCKSUPPLIERS.sMINORDQTY, s3STOCKSUPPLIERS.sREQQTY, "
-        mySQL = mySQL & "s3STOCKSUPPLIERS.SYSID AS STOCKSUPPID, s3STOCKDESCRIPTION.sSOLDBY "
+        mySQL = mySQL & "s3STOCKSUPPLIERS.SYSID AS STOCKSUPPID, s3STOCKDESCRIPTION.sSOLDBY, "
+        mySQL = mySQL & "s3SUPPLIERS.sCODE, s3SUPPLIERS.sCOMPANYNAME, s3STOCKSUPPLIERS.sSUPPLIERID, s3STOCKRANGECOSTING.SYSID AS ITEMID "
         mySQL = mySQL & "FROM s3SUPPLIERS RIGHT OUTER JOIN "
         mySQL = mySQL & "s3STOCKSUPPS RIGHT OUTER JOIN "
         mySQL = mySQL & "s3STOCKSUPPLIERS ON s3STOCKSUPPS.sSUPPID = s3STOCKSUPPLIERS.sSUPPLIERID RIGHT OUTER JOIN "
@@ -342,6 +343,7 @@ Partial Public Class frmPOCollation1
                                 ' their first record.
                                 myBoMRs.Close()
                                 myBoMRs = myStockSuppDefRecs
+                                myStockSuppDefRecs = New ADODB.Recordset
                                 If mySoldBy = "E" Then
 
                                 End If
@@ -359,6 +361,8 @@ Partial Public Class frmPOCollation1
                                     myPartDepth = CDbl(GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad))
                                     myQty = myPartDepth / (myStructureID / 1000)
                                 End If
+                            Else
+                                myStockSuppDefRecs.Close()
                             End If
                         End If
                     End If
