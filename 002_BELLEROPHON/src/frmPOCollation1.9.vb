@@ -227,7 +227,7 @@ Partial Public Class frmPOCollation1
                 End If
                 rsSet.Close()
             Catch ex As Exception
-
+                If rsSet.State = ObjectStateEnum.adStateOpen Then rsSet.Close()
             End Try
         End If
     End Sub
@@ -254,11 +254,11 @@ Partial Public Class frmPOCollation1
                     sOrdDelDate = s3GBCode.GetText("sACTDATE", "s3ORDERINFO", "sORDERID=" & lblOrderNo.Text, myDad)
                     If sOrdDelDate <> "" Then
                         dtOrdDelDate = CDate(sOrdDelDate)
-                        ' Formatting to dd/MM/yyyy and parsing back removes the time of day, so
+                        ' Taking the Date part removes the time of day, so
                         ' the comparison below is by calendar date only.
-                        dtOrdDelDate = CDate(Format(dtOrdDelDate, "dd/MM/yyyy"))
+                        dtOrdDelDate = dtOrdDelDate.Date
                     End If
-                    If CDate(Format(dtpItemDelDate.Value, "dd/MM/yyyy")) >= dtOrdDelDate Then
+                    If dtpItemDelDate.Value.Date >= dtOrdDelDate Then
                         If s3GBCode.cMsgBox("Yes", "No", "The Requested Delivery Date for the PO will be after or on the same day as the Delivery Date of the Order. Continue with this?", "Please Confirm", False, False) = 1 Then
                             bContinue = True
                         Else
