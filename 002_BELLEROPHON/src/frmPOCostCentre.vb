@@ -193,10 +193,10 @@ Public Class frmPOCostCentre
     ''' </summary>
     Private Sub GetStaffPurchasingDetails(ByVal myListView As ListView)
 
+        Dim MyData As New Recordset
         Try
             'populate the staff list and department list
 
-            Dim MyData As New Recordset
             Dim mySQL As String
 
             Dim Count As Integer
@@ -229,7 +229,7 @@ Public Class frmPOCostCentre
                 ' cursor's count.
                 For Count = 0 To myRecCount - 1
                     mysysid = MyData.Fields("SYSID").Value
-                    myText = MyData.Fields("FORENAME").Value + " " + MyData.Fields("SURNAME").Value
+                    myText = Convert.ToString(MyData.Fields("FORENAME").Value) + " " + Convert.ToString(MyData.Fields("SURNAME").Value)
                     Dim myListItem As New ListViewItem(mysysid)
 
                     ' Only "Y" marks a member as on stop (red). Any other value, including empty,
@@ -246,8 +246,8 @@ Public Class frmPOCostCentre
                     myListItem.SubItems.Add(MyData.Fields("ANNUALSPEND").Value)
                     ' Subitem 4 (USERID) is the value used as cUSERID for every assignment, lookup
                     ' and insert on this form.
-                    myListItem.SubItems.Add(MyData.Fields("USERID").Value)
-                    myListItem.SubItems.Add(MyData.Fields("DEPARTMENT").Value)
+                    myListItem.SubItems.Add(Convert.ToString(MyData.Fields("USERID").Value))
+                    myListItem.SubItems.Add(Convert.ToString(MyData.Fields("DEPARTMENT").Value))
                     myListItem.SubItems.Add(MyData.Fields("ONSTOP").Value)
                     myListView.Items.AddRange(New ListViewItem() {myListItem})
 
@@ -261,6 +261,8 @@ Public Class frmPOCostCentre
             ' Any exception ends the fill and shows this single message. Rows added before the
             ' failure stay in the list.
             cMsgBoxOK("Ok", "Error Populating Staff List.", "Error", False, False)
+        Finally
+            If MyData.State = ObjectStateEnum.adStateOpen Then MyData.Close()
         End Try
 
     End Sub
@@ -420,6 +422,7 @@ Public Class frmPOCostCentre
         If MyData.RecordCount > 0 Then
             CheckExists = True
         End If
+        MyData.Close()
 
     End Function
 
