@@ -346,7 +346,7 @@ Public Class frmPOCostCentres
         'Set current row as default
         UpdateData(myTable, "bDEFAULT", "'True'", "SYSID=" & myView.GetRowCellValue(myView.FocusedRowHandle, "ID").ToString)
         'Re-enable the Default Cost Centre Code ID when a new default cost centre code has been assigned. Issue 176
-        s3GBCode.cnstDefCostCentre = myView.GetRowCellValue(myView.FocusedRowHandle, "ID").ToString
+        If sGridName = "gcCCodes" Then s3GBCode.cnstDefCostCentre = myView.GetRowCellValue(myView.FocusedRowHandle, "ID").ToString
         'Update screen
         If sGridName = "gcCCodes" Then
             ' Reloading moves the yellow highlight to the new default.
