@@ -262,7 +262,7 @@ Public Class frmPOInv
         If rgDateOpts.SelectedIndex = 0 Then
             PopPOList("AND pDATE>='" & Format(dtpFrom.DateTime, "MM/dd/yyyy") & "' AND pDATE<='" & Format(dtpTo.DateTime, "MM/dd/yyyy") & "'", "")
         Else
-            PopPOList("AND pORDEREDDATETIME>='" & Format(dtpFrom.DateTime, "MM/dd/yyyy") & "' AND pORDEREDDATETIME<='" & Format(dtpTo.DateTime, "MM/dd/yyyy") & "'", "")
+            PopPOList("AND pORDEREDDATETIME>='" & Format(dtpFrom.DateTime, "MM/dd/yyyy") & "' AND pORDEREDDATETIME<'" & Format(dtpTo.DateTime.AddDays(1), "MM/dd/yyyy") & "'", "")
         End If
     End Sub
 
@@ -536,7 +536,7 @@ Public Class frmPOInv
                 gvItems.Columns.Item("Inv Diff Reason").OptionsColumn.AllowEdit = True
                 If e.Column.Name = "colInvQty" Then
                     ' myInvQty is form-level and is only set here. The insert test below reads the
-                    ' value left by the most recent Inv Qty edit on any line.
+                    ' Inv Qty of the edited line itself.
                     myInvQty = e.Value
                     If e.Value < 0 Then
                         ' A negative quantity is replaced with 1, which raises this handler again
@@ -561,7 +561,7 @@ Public Class frmPOInv
                     Catch ex As Exception
                     End Try
                     ' A zero quantity removes the line's invoice row and clears the difference.
-                    ' Because myInvQty is now 0, the insert branch below is skipped and the line
+                    ' Because the line's Inv Qty is now 0, the insert branch below is skipped and the line
                     ' stays without a row.
                     If Val(e.Value) = 0 Then
                         DeleteData("agPOLINEINV", "SYSPOLINEINV=" & gvItems.GetRowCellValue(e.RowHandle, "INVID").ToString, myDad)
@@ -624,7 +624,7 @@ Public Class frmPOInv
                     End If
                 End If
                 If CheckItemAdded(gvItems.GetRowCellValue(e.RowHandle, "ID")) = False Then
-                    If myInvQty <> 0 Then
+                    If Val(gvItems.GetRowCellValue(e.RowHandle, "Inv Qty")) <> 0 Then
                         Dim sql As String = ""
                         Dim myNewSeed As Long
                         myNewSeed = GetNewSeed(myDad)
@@ -718,6 +718,7 @@ Public Class frmPOInv
         If e.Column.Name = "colPay" Then
             If gvItems.GetRowCellValue(e.RowHandle, "Inv Qty") = 0 Then
                 gvItems.Columns.Item("Pay").OptionsColumn.AllowEdit = False
+                gvItems.HideEditor()
             Else
                 Try
                     UpdateData("agPOLINEINV", "bPAY", "'" & e.Value.ToString & "'", "SYSPOLINEINV=" & gvItems.GetRowCellValue(e.RowHandle, "INVID").ToString, myDad)
