@@ -114,16 +114,16 @@ Public Class frmPOManage
 
     Private Sub gvStaff_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gvStaff.FocusedRowChanged
         If e.FocusedRowHandle >= 0 Then
-            txtName.Text = gvStaff.GetRowCellValue(e.FocusedRowHandle, "Name")
-            txtCreditLimit.Text = gvStaff.GetRowCellValue(e.FocusedRowHandle, "CreditLimit")
-            txtAnnualAllow.Text = gvStaff.GetRowCellValue(e.FocusedRowHandle, "AnnualAllow")
-            If gvStaff.GetRowCellValue(e.FocusedRowHandle, "OnStop") = "Y" Then
+            txtName.Text = Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "Name"))
+            txtCreditLimit.Text = Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "CreditLimit"))
+            txtAnnualAllow.Text = Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "AnnualAllow"))
+            If Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "OnStop")) = "Y" Then
                 chkboxOnStop.Checked = True
             Else
                 chkboxOnStop.Checked = False
             End If
 
-            Call CalcCreditDetails(gvStaff.GetRowCellValue(e.FocusedRowHandle, "USERID"), gvStaff.GetRowCellValue(e.FocusedRowHandle, "Dept"))
+            Call CalcCreditDetails(Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "USERID")), Convert.ToString(gvStaff.GetRowCellValue(e.FocusedRowHandle, "Dept")))
         End If
     End Sub
     Private Sub CalcPeriodNo()
@@ -132,7 +132,7 @@ Public Class frmPOManage
 
         rsPer = New Recordset
 
-        DateToUse = Format(Now, "dd/MM/yyyy")
+        DateToUse = Now.Date
 
         Dim sSQL As String
 
