@@ -186,7 +186,8 @@ Partial Public Class frmPOMy
             End With
 
         Catch ex As Exception
-            ' On error the list may be partly filled and the recordset is left open.
+            ' On error the list may be partly filled; the recordset is closed if still open.
+            If oRs IsNot Nothing AndAlso oRs.State <> 0 Then oRs.Close()
             Call cMsgBoxOK("Ok", "Error Populating P.O. List.", "Error", False, False)
         End Try
 
@@ -202,7 +203,7 @@ Partial Public Class frmPOMy
 
             ' With nothing selected, SelectedItems(0) throws and the catch below shows the error
             ' box. The list text must parse as a whole number for CLng.
-            sSQL = "SELECT POM.pPONO, POM.pTIME, POM.pDATE, SUPP.sCOMPANYNAME AS SUPPNAME, CUST.NAME AS CUSTNAME, SF.FORENAME, SF.SURNAME, POM.pVALUEEXVAT, POM.pVAT, POM.pTOTAL, POM.pAUTH, SF1.FORENAME AS AFORENAME, SF1.SURNAME AS ASURNAME, POM.pAUTHBY, POM.pAUTHTIME, POM.pAUTHDATE, ISNULL(POM.pORDERED, 'N') AS ORDERED, SUPP.sEMAIL, SUPP.sFAX, SF.EMAIL, POM.pORDEREDDATETIME, POM.pREQDELDATE, POM.pPOORDEREDBY, SF.FORENAME AS ORDBYF, SF.SURNAME AS ORDBYS FROM s3POMAIN AS POM LEFT OUTER JOIN s3STAFF ON POM.pPOORDEREDBY = s3STAFF.USERid LEFT OUTER JOIN s3SUPPLIERS AS SUPP ON POM.pSUPPNAME = SUPP.SYSID LEFT OUTER JOIN s3CUSTOMER AS CUST ON POM.pCUSTNAME = CUST.SYSID LEFT OUTER JOIN s3STAFF AS SF1 ON POM.pAUTHBY = SF1.USERid LEFT OUTER JOIN s3STAFF AS SF ON POM.pORDEREDBY = SF.USERid WHERE POM.pPONO = " & CLng(Me.lviewPOList.SelectedItems(0).SubItems(0).Text)
+            sSQL = "SELECT POM.pPONO, POM.pTIME, POM.pDATE, SUPP.sCOMPANYNAME AS SUPPNAME, CUST.NAME AS CUSTNAME, SF.FORENAME, SF.SURNAME, POM.pVALUEEXVAT, POM.pVAT, POM.pTOTAL, POM.pAUTH, SF1.FORENAME AS AFORENAME, SF1.SURNAME AS ASURNAME, POM.pAUTHBY, POM.pAUTHTIME, POM.pAUTHDATE, ISNULL(POM.pORDERED, 'N') AS ORDERED, SUPP.sEMAIL, SUPP.sFAX, SF.EMAIL, POM.pORDEREDDATETIME, POM.pREQDELDATE, POM.pPOORDEREDBY, s3STAFF.FORENAME AS ORDBYF, s3STAFF.SURNAME AS ORDBYS FROM s3POMAIN AS POM LEFT OUTER JOIN s3STAFF ON POM.pPOORDEREDBY = s3STAFF.USERid LEFT OUTER JOIN s3SUPPLIERS AS SUPP ON POM.pSUPPNAME = SUPP.SYSID LEFT OUTER JOIN s3CUSTOMER AS CUST ON POM.pCUSTNAME = CUST.SYSID LEFT OUTER JOIN s3STAFF AS SF1 ON POM.pAUTHBY = SF1.USERid LEFT OUTER JOIN s3STAFF AS SF ON POM.pORDEREDBY = SF.USERid WHERE POM.pPONO = " & CLng(Me.lviewPOList.SelectedItems(0).SubItems(0).Text)
 
             With oRs
                 .Open(sSQL, myDad.myConnection, 1, -1)
@@ -306,6 +307,7 @@ Partial Public Class frmPOMy
             End With
 
         Catch ex As Exception
+            If oRs IsNot Nothing AndAlso oRs.State <> 0 Then oRs.Close()
             Call cMsgBoxOK("Ok", "Error Getting Main P.O. info.", "Error", False, False)
         End Try
 
