@@ -9,9 +9,9 @@ Partial Public Class frmPOMy
 
     Private Sub GetItemPODetails()
         'retrieves purchase order details
+        Dim rsPOItemDets As New ADODB.Recordset
         Try
 
-            Dim rsPOItemDets As New ADODB.Recordset
             Dim i As Integer
             Dim strItemCheck As String
             Dim myBackColor As System.Drawing.Color = White
@@ -19,6 +19,7 @@ Partial Public Class frmPOMy
             Dim bReq As Boolean
             Dim bOrd As Boolean
             Dim bRec As Boolean
+            Dim bNotRec As Boolean
             Dim bPGR As Boolean
 
             ' CLng rejects a non-numeric selection before it reaches the SQL. It also needs a
@@ -93,6 +94,8 @@ Partial Public Class frmPOMy
                 End If
                 If rsPOItemDets.Fields("pSTATUS").Value = "REC" Then
                     bRec = True
+                Else
+                    bNotRec = True
                 End If
                 If rsPOItemDets.Fields("pSTATUS").Value = "PGR" Then
                     bPGR = True
@@ -112,8 +115,12 @@ Partial Public Class frmPOMy
 
             ' These checks run in rising order of progress and each one overwrites the last, so
             ' the furthest status found on any line wins. For example, one REQ line and one PGR
-            ' line give GreenYellow and "Part Goods Received". If no line has a known status, the
-            ' colour stays White and the heading keeps its previous text.
+            ' line give GreenYellow and "Part Goods Received". Goods Received needs every line
+            ' received; some lines received give Part Goods Received. If no line has a known
+            ' status, the colour stays White and the heading keeps its previous text.
+            If bRec = True And bNotRec = True Then
+                bPGR = True
+            End If
             If bReq = True Then
                 myBackColor = System.Drawing.Color.Red
                 lblPOMainHeading.Text = "P.O. Main Details (Required)"
@@ -144,6 +151,7 @@ Partial Public Class frmPOMy
             rsPOItemDets.Close()
 
         Catch ex As Exception
+            If rsPOItemDets.State <> ADODB.ObjectStateEnum.adStateClosed Then rsPOItemDets.Close()
             s3GBCode.cMsgBoxOK("Ok", "Error Getting P.O. Item info.", "Error", False, False)
         End Try
     End Sub
@@ -174,11 +182,11 @@ Partial Public Class frmPOMy
     ''' with it.
     ''' </summary>
     Private Sub CreateCrystalPO(ByVal myOption As String, Optional ByVal bCover As Boolean = False)
+        Dim myReport As ReportDocument = Nothing
+        Dim myViewer As CrystalReportViewer = Nothing
         Try
 
             bCreateErr = False
-            Dim myReport As ReportDocument
-            Dim myViewer As CrystalReportViewer
             myReport = Nothing
 
             If bCover = False Then
@@ -293,6 +301,7 @@ Partial Public Class frmPOMy
                 ' The user's copy reuses the attachment already sent to the supplier.
                 s3GBCode.SendEmail(lblUSEREMAIL.Text, lblUSEREMAIL.Text, "Copy of P.O. No." & lviewPOList.SelectedItems(0).SubItems(0).Text _
                , "This Email contains a copy for your records.", False, myPOAttachment, "")
+                myMessage.Dispose()
 
 
                 s3GBCode.cMsgBoxOK("Ok", "P.O. No." & lviewPOList.SelectedItems(0).SubItems(0).Text & " has been Emailed to the Supplier and a Copy sent to your email address.", "Success", False, False)
@@ -329,6 +338,14 @@ Partial Public Class frmPOMy
         Catch ex As Exception
             ' An error part way through does not undo copies already printed or mail already sent.
             bCreateErr = True
+            Try
+                If myViewer IsNot Nothing Then myViewer.Dispose()
+            Catch
+            End Try
+            Try
+                If myReport IsNot Nothing Then myReport.Dispose()
+            Catch
+            End Try
             s3GBCode.cMsgBoxOK("Ok", "Error Creating P.O.", "Error", False, False)
         End Try
     End Sub
