@@ -132,6 +132,14 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
+        ' The type of the values of the field the column shows (Object where the rows have no such field).
+        Public ReadOnly Property ColumnType As Type
+            Get
+                Dim p = If(mView Is Nothing, Nothing, mView.Bs.GetItemProperties(Nothing).Find(mField, True))
+                Return If(p Is Nothing, GetType(Object), p.PropertyType)
+            End Get
+        End Property
+
         Public ReadOnly Property ColumnHandle As Integer
             Get
                 Return AbsoluteIndex

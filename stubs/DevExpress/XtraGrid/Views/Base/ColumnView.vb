@@ -318,6 +318,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Try
         End Sub
 
+        ' Closes the cell's editor and drops what was typed in it.
+        Public Sub HideEditor()
+            If Surface IsNot Nothing AndAlso Surface.IsCurrentCellInEditMode Then Surface.CancelEdit() : Surface.EndEdit()
+        End Sub
+
         Public Sub UpdateCurrentRow()
             If Surface IsNot Nothing Then Surface.EndEdit()
             Bs.EndEdit()
