@@ -112,9 +112,10 @@ Partial Public Class frmIntakeAnalysisAdmin
             Else
                 ' A total field combines other columns. Each token that is not an operator is
                 ' looked up by COLTITLE, and that column's stored equation is joined on with
-                ' ",+,". Because sEquation still holds the built equation, the looked-up equations
-                ' are appended after it.
+                ' ",+,". sEquation is cleared after the split, so only the looked-up equations
+                ' are stored.
                 newRowStr = sEquation.Split(",")
+                sEquation = ""
 
                 For Each tKey As String In newRowStr
                     If tKey <> "" And tKey <> "+" And tKey <> "*" And tKey <> "-" And tKey <> "/" And tKey <> "%" Then
@@ -222,8 +223,11 @@ Partial Public Class frmIntakeAnalysisAdmin
                     Exit Sub
                 End If
             End If
-        Else
+        End If
 
+        If divID <> 0 Then
+
+            sdivision = ""
             cbDivision.Text = s3GBCode.GetText("DIVISION", "S3STAFFDIVISIONs", "SYSID = " & divID, myDad)
             TextEdit3.Text = "Viewing invoice fields for " & cbDivision.Text
             TextEdit3.Properties.ReadOnly = True
