@@ -65,7 +65,7 @@ Partial Public Class frmIntakeAnalysisAdmin
 
                         If myCustomerCount > 0 Then
                             'multiple customers...guess I have to delete from sql
-                            myCommand.CommandText = "DELETE FROM AGINTAKESQL WHERE ',' + DIVISION + ',' like '%," & rs.Fields("IDIVISIONID").Value & ",%'"
+                            myCommand.CommandText = "DELETE FROM AGINTAKESQL WHERE ASSOCIATE = '" & mySQLField & "' AND ',' + DIVISION + ',' like '%," & rs.Fields("IDIVISIONID").Value & ",%'"
                             Try
                                 myCommand.ExecuteScalar()
                             Catch ex As Exception
@@ -148,7 +148,7 @@ Partial Public Class frmIntakeAnalysisAdmin
                             myEquation = "''DIFFERENCE''"
                         End If
                     End If
-                    myFields.Add(myEquation)
+                    If FixNullBool(rs.Fields("diffField").Value) Then myFields.Add(myEquation)
                 Else
                     If fields.Length > 1 Then
                         myEquation = getEquation(rs.Fields("sysIntakeAnalysis").Value, fields, divisionName, i) & " AS " & column.ColumnName
@@ -196,6 +196,7 @@ Partial Public Class frmIntakeAnalysisAdmin
                 myEquation = myEquation.Replace(666, "SO.SYSID")
             End If
         Else
+            rs.Close()
             myEquation = "NO SQL GENERATED"
         End If
 
@@ -304,8 +305,10 @@ Partial Public Class frmIntakeAnalysisAdmin
             If fields.Length = 1 Then
                 tempSQL = "(" & getTotal(str, divisionName, ID, myFieldType, invoiceID, lastYear)
             End If
+            rs.Close()
             Return tempSQL
         Else
+            rs.Close()
             Return "NO EQUATION FOUND"
         End If
 
