@@ -170,8 +170,11 @@ Partial Public Class frmIntakeAnalysisAdmin
                         ' joins limit which orders count.
                         fullQuery = fullQuery & " WHERE SALESOUTLET = " & ID & " AND "
 
-                        fullQuery = fullQuery & " s3ORDERS.ORDDATE BETWEEN ''" & startDate & "'' AND ''" & endDate & "'' And "
+                        fullQuery = fullQuery & " s3ORDERS.ORDDATE BETWEEN ''" & startDate & "'' AND ''" & endDate & "'' "
 
+                        If Not (filter = "") Then
+                            fullQuery = fullQuery & " And "
+                        End If
                         fullQuery = fullQuery & filter & ")"
                         fullQuery = fullQuery
                     ElseIf colType = "STATISTICAL" Then
@@ -359,6 +362,7 @@ Partial Public Class frmIntakeAnalysisAdmin
                     rs0.MoveNext()
                 Loop
             End If
+            rs0.Close()
         ElseIf txtColType.Text = "COST OF SALE" Then
             txtCostType.Visible = True
             LabelControl5.Text = "Stock Type"
