@@ -69,9 +69,11 @@ Partial Public Class frmIntakeAnalysisAdmin
             oleC.CommandText = "SELECT IDIVISIONID FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & DID & ",%'"
             ' ExecuteScalar gives the first column of the first row, so rslt is the source's
             ' division list, e.g. "5" or "5,9".
-            Dim rslt As String = oleC.ExecuteScalar
+            Dim rslt As String = Convert.ToString(oleC.ExecuteScalar)
             ' If the target ID is already in the source's list, nothing is changed.
-            If CBool(("," & rslt & ",").Contains("," & DivID & ",")) = True Then
+            If rslt = "" Then
+                cMsgBoxOK("OK", "There are no fields to copy from the selected division.", "Error", True, True)
+            ElseIf CBool(("," & rslt & ",").Contains("," & DivID & ",")) = True Then
                 cMsgBoxOK("OK", "The Division " & cbDivision.Text & " is already sharing the invoice fields of " & lbCustTypes.SelectedValue & ".", "Error", True, True)
             Else
                 'delete previous settings, and reassign all with lists
@@ -92,10 +94,14 @@ Partial Public Class frmIntakeAnalysisAdmin
                             dataset = CStr(rsde.Fields("IDIVISIONID").Value)
                             DivIDS = dataset.Split(",")
                             For Each Group In DivIDS
-                                If DivIDS.Length > 1 Then
-                                    tmp &= "," & Group
+                                If Group.Trim() <> DivID.ToString Then
+                                    Ct += 1
+                                    If Ct > 1 Then
+                                        tmp &= "," & Group.Trim()
+                                    Else
+                                        tmp = Group.Trim()
+                                    End If
                                 End If
-                                Ct += 1
                             Next
                             sqlStr2 &= "UPDATE AGINTAKEANALYSIS2 SET IDIVISIONID = '" & tmp & "' WHERE SYSINTAKEANALYSIS = " & rsde.Fields("SYSINTAKEANALYSIS").Value & ";" & Environment.NewLine
                         End If
@@ -109,6 +115,7 @@ Partial Public Class frmIntakeAnalysisAdmin
                         cMsgBoxOK("OK", "Error updating division in AGINTAKEANALYSIS2", "Error", True, True)
                     End Try
                 End If
+                rsde.Close()
                 'copy settings over to the table
                 sqlStr = "UPDATE AGINTAKEANALYSIS2 SET iDIVISIONID = '" & rslt & "," & DivID & "' WHERE IDIVISIONID = '" & rslt & "'"
                 oleC.CommandText = sqlStr
@@ -144,6 +151,7 @@ Partial Public Class frmIntakeAnalysisAdmin
             str = "SELECT * FROM AGINTAKEANALYSIS2 WHERE ',' + IDIVISIONID + ',' LIKE '%," & DivID & ",%'"
             Dim tmpStr As String = ""
             rsDivision.Open(str, , , , -1)
+            Try
             If rsDivision.EOF = False Then
                 rsDivision.MoveFirst()
                 Dim tmp As String
@@ -197,7 +205,6 @@ Partial Public Class frmIntakeAnalysisAdmin
                     rsDivision.MoveNext()
                 End While
 
-                rsDivision.Close()
                 oleC.CommandText = tmpStr
                 Try
                     oleC.ExecuteScalar()
@@ -209,6 +216,9 @@ Partial Public Class frmIntakeAnalysisAdmin
 
                 End Try
             End If
+            Finally
+                rsDivision.Close()
+            End Try
         End If
     End Sub
 
