@@ -124,7 +124,7 @@ Public Class ucAnalCont
         ' The configuration rows, taken in FIELDORDER, define the table columns. insertValues
         ' copies the query result by position, so the stored SQL must return its columns in this
         ' same order.
-        Dim str As String = "Select * from agIntakeAnalysis2 Where iDivisionID like '%" & divID & "%' order BY FIELDORDER"
+        Dim str As String = "Select * from agIntakeAnalysis2 Where ',' + iDivisionID + ',' like '%," & divID & ",%' order BY FIELDORDER"
         Dim cmdColumns As New OleDb.OleDbCommand(str, myDad.myOleConnection)
         Dim cmdValues As New OleDb.OleDbCommand(str, myDad.myOleConnection)
         Dim reader As OleDb.OleDbDataReader
@@ -370,7 +370,7 @@ Public Class ucAnalCont
         Dim myColumns As Integer
         Dim count As Integer
         cmd.Connection = myDad.myOleConnection
-        cmd.CommandText = "SELECT COUNT(COLTITLE) FROM agIntakeAnalysis2 WHERE INCLASTYEAR = 'TRUE' AND IDIVISIONID LIKE '%" & GetID("SYSID", "s3STAFFDIVISIONS", "DIVISION = '" & Replace(divisionName, "'", "''") & "'", myDad) & "%'"
+        cmd.CommandText = "SELECT COUNT(COLTITLE) FROM agIntakeAnalysis2 WHERE INCLASTYEAR = 'TRUE' AND ',' + IDIVISIONID + ',' LIKE '%," & GetID("SYSID", "s3STAFFDIVISIONS", "DIVISION = '" & Replace(divisionName, "'", "''") & "'", myDad) & ",%'"
         Return cmd.ExecuteScalar
 
     End Function
@@ -386,8 +386,8 @@ Public Class ucAnalCont
         totalFinLY = 0
         totalStat = 0
         totalStatLY = 0
-        sql = "SELECT * FROM agIntakeAnalysis2 Where iDivisionID like '%" & GetID("SYSID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(divName, "'", "''") & "'", myDad) & "%' AND AddToSum = 'TRUE'"
-        rs.Open("SELECT * FROM agIntakeAnalysis2 Where iDivisionID like '%" & GetID("SYSID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(divName, "'", "''") & "'", myDad) & "%' AND AddToSum = 'TRUE'")
+        sql = "SELECT * FROM agIntakeAnalysis2 Where ',' + iDivisionID + ',' like '%," & GetID("SYSID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(divName, "'", "''") & "'", myDad) & ",%' AND AddToSum = 'TRUE'"
+        rs.Open("SELECT * FROM agIntakeAnalysis2 Where ',' + iDivisionID + ',' like '%," & GetID("SYSID", "S3STAFFDIVISIONS", "DIVISION = '" & Replace(divName, "'", "''") & "'", myDad) & ",%' AND AddToSum = 'TRUE'")
         If Not rs.EOF Then
             rs.MoveFirst()
             While Not rs.EOF
@@ -484,7 +484,7 @@ Public Class ucAnalCont
         Else
             ' colType is concatenated in as a column name, so it must name one of the
             ' configuration colour columns. That column holds an ARGB integer.
-            cmd.CommandText = "SELECT " & colType & " AS COLOUR FROM agintakeanalysis2 WHERE colTITLE = ? AND IDIVISIONID LIKE '%" & CStr(divID) & "%'"
+            cmd.CommandText = "SELECT " & colType & " AS COLOUR FROM agintakeanalysis2 WHERE colTITLE = ? AND ',' + IDIVISIONID + ',' LIKE '%," & CStr(divID) & ",%'"
             cmd.Parameters.AddWithValue("@colTitle", theColTitle)
             Dim bColID As Integer
             theColor = Drawing.Color.FromArgb(FixNullInt(cmd.ExecuteScalar))
@@ -528,7 +528,7 @@ Public Class ucAnalCont
         Dim cmd As OleDb.OleDbCommand
         cmd = New OleDb.OleDbCommand
         cmd.Connection = myDad.myOleConnection
-        cmd.CommandText = "SELECT FIELDORDER FROM AGINTAKEANALYSIS2 Where iDivisionID like '%" & divID & "%' AND colTitle = ?"
+        cmd.CommandText = "SELECT FIELDORDER FROM AGINTAKEANALYSIS2 Where ',' + iDivisionID + ',' like '%," & divID & ",%' AND colTitle = ?"
         cmd.Parameters.AddWithValue("@colTitle", colName)
         ' Runs the same query twice. An empty or missing FIELDORDER returns the 666 marker.
         If FixNull(cmd.ExecuteScalar) = "" Then
@@ -542,7 +542,7 @@ Public Class ucAnalCont
         Dim cmd As OleDb.OleDbCommand
         cmd = New OleDb.OleDbCommand
         cmd.Connection = myDad.myOleConnection
-        cmd.CommandText = "SELECT incLASTYEAR FROM AGINTAKEANALYSIS2 Where iDivisionID like '%" & divID & "%' AND colTitle = ?"
+        cmd.CommandText = "SELECT incLASTYEAR FROM AGINTAKEANALYSIS2 Where ',' + iDivisionID + ',' like '%," & divID & ",%' AND colTitle = ?"
         cmd.Parameters.AddWithValue("@colTitle", colname)
         Return FixNullBool(cmd.ExecuteScalar)
     End Function
@@ -551,7 +551,7 @@ Public Class ucAnalCont
         cmd = New OleDb.OleDbCommand
         cmd.Connection = myDad.myOleConnection
 
-        cmd.CommandText = "SELECT diffField FROM AGINTAKEANALYSIS2 Where iDivisionID like '%" & divID & "%' AND colTitle = ?"
+        cmd.CommandText = "SELECT diffField FROM AGINTAKEANALYSIS2 Where ',' + iDivisionID + ',' like '%," & divID & ",%' AND colTitle = ?"
         cmd.Parameters.AddWithValue("@colTitle", colname)
         Return FixNullBool(cmd.ExecuteScalar)
     End Function
