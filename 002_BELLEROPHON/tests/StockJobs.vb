@@ -792,6 +792,43 @@ Public Class StockJobs
         IO.File.Delete(file)
     End Sub
 
+    ' Update Products reads a line shorter than the file's columns as empty where it ends: a line
+    ' with no description does not take the description of the line before it.
+    <Fact>
+    Public Sub UpdateProductsGivesAShortLineNoValueOfTheLineBefore()
+        StockItemWithARange(83, "PULL1", "Pewter")
+        StockItemWithARange(84, "PULL2", "Copper")
+        Dim supplierId = Supplier("PLS", "Pull Supplies")
+        StockSupplier("PULL1", "Pewter", "Pull Supplies", "PL-1", "Pull 1")
+        StockSupplier("PULL2", "Copper", "Pull Supplies", "PL-2", "Pull 2")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs short line " & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(file, {"0," & supplierId & ",Pull Supplies,PULL1,PL-1,Pewter pull,12,7,PL-1,25", "0," & supplierId & ",Pull Supplies,PULL2,PL-2"})
+        Dim f = Session.Find(Of frmImport)(s.OpenFresh(Stock, "Update Products"))
+        s.WithFile("Open", file, Sub() Session.Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.Button1.PerformClick())
+        f.cbUseSuppID.Checked = True
+        f.cbDesc.Checked = True
+        ' (the grid's empty row for a new line ends the run with "Problem with update", as above)
+        Assert.StartsWith("Problem with update", s.Saying(Sub() f.Button2.PerformClick()).Last())
+        Assert.Equal("Pewter pull", s.Scalar("SELECT sSUPPDESC FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "PL-1"))
+        Assert.NotEqual("Pewter pull", s.Scalar("SELECT sSUPPDESC FROM s3STOCKSUPPLIERS WHERE sSUPPCODE = ?", "PL-2"))
+        IO.File.Delete(file)
+    End Sub
+
+    ' Update Products, with the supplier's id not read from the file, asks for the supplier when
+    ' none is chosen, and changes nothing.
+    <Fact>
+    Public Sub UpdateProductsAsksForTheSupplier()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs no supplier " & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(file, {"0,,,BOLT1,B-1,Bolt 1,12,7,B-1,25"})
+        Dim f = Session.Find(Of frmImport)(s.OpenFresh(Stock, "Update Products"))
+        s.WithFile("Open", file, Sub() Session.Invoke(f.tbFileName, "OnClick", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.Button1.PerformClick())
+        f.cbDesc.Checked = True
+        Assert.Equal({"Are you Sure you want to Update the Supplier Information?", "Please select a Supplier."}, s.Saying(Sub() f.Button2.PerformClick()))
+        IO.File.Delete(file)
+    End Sub
+
     ' M.R.P. orders what brings each range below its minimum back up to its maximum: an item with 2
     ' in stock, a minimum of 5 and a maximum of 20 gets an M.R.P. order line of 18.
     <Fact>
