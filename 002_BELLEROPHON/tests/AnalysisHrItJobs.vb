@@ -679,6 +679,24 @@ Public Class AnalysisHrItJobs
         Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(If(ex.InnerException, ex))
     End Sub
 
+    ' Intake Analysis by week number of a financial year (not this year's) whose 1 January is a
+    ' Wednesday, 2025: week 1 starts on Monday 30 December 2024, and each week chosen starts seven
+    ' days after the one before.
+    <Fact>
+    Public Sub IntakeAnalysisWeeksOfAYearStartingOnAWednesday()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
+        Assert.Empty(s.Saying(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
+        Dim f = Session.Find(Of frmIntakeAnalysis)(page)
+        Assert.Empty(s.Saying(Sub()
+                                  f.chUseThisYear.Checked = False
+                                  f.cbFinYear.Text = "2025"
+                                  f.chWeekNo.Checked = True
+                                  f.cbWeek.Text = "3"
+                              End Sub))
+        Assert.StartsWith("Dates: 13/01/2025 to 19/01/2025", f.LabelControl4.Text)
+    End Sub
+
 End Class
 
 ' HR & Training works the staff roles of the C.R.M. (frmCustRole), whose tables only the C.R.M.
