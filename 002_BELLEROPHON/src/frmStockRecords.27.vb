@@ -96,6 +96,8 @@ Partial Public Class frmStockRecords
 		g.DrawString("SUP CODE: " & sSupCode, fn, System.Drawing.Brushes.Black, 2, 15)
 		g.DrawString("SUP NAME: " & sSupName, fn, System.Drawing.Brushes.Black, 2, 20)
 		g.DrawString("RANGE   : " & sRange, fn, System.Drawing.Brushes.Black, 2, 25)
+		fn.Dispose()
+		fn2.Dispose()
 
 
 
