@@ -214,6 +214,8 @@ Partial Public Class frmStockRecordsBAK
         g.DrawString("Z: " & sZ, arialfont, Brushes.Black, 32, 25)
 
         g.DrawString("Handing: " & sHANDING, arialfont, Brushes.Black, 2, 30)
+        arialfont.Dispose()
+        arialfont12.Dispose()
 
     End Sub
 
