@@ -192,6 +192,8 @@ Partial Public Class frmStockRecordsBAK
         e.DrawString("SUP CODE: " & sSupCode, MyFont, Brushes.Black, 2, 15)
         e.DrawString("SUP NAME: " & sSupName, MyFont, Brushes.Black, 2, 20)
         e.DrawString("RANGE   : " & sRangeName, MyFont, Brushes.Black, 2, 25)
+        MyFont.Dispose()
+        MyFont2.Dispose()
 
     End Sub
 
