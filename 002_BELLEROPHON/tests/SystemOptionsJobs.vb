@@ -499,6 +499,42 @@ Public Class SystemOptionsJobs
         Assert.Equal("30 days", CStr(s.Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
     End Sub
 
+    ' Lookup Maintenance amends a saved credit code's terms to text that is also a code (COD, cash on
+    ' delivery, given terms "COD"), and Delete Row takes a saved code off the list.
+    <Fact>
+    Public Sub LookupMaintenanceAmendsTermsAndDeletesACreditCode()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Credit Codes")
+        For Each code In {({"COD", "Cash on delivery"}), ({"C60", "60 days"})}
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code(0))
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", code(1))
+        Next
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Session.Click(f.btnSaveNew)))
+        Dim codes = Function() Enumerable.Range(0, f.GridViewTableDetails.RowCount).Select(Function(i) CStr(f.GridViewTableDetails.GetRowCellValue(i, "cCODE"))).ToList()
+        f.GridViewTableDetails.FocusedRowHandle = codes().IndexOf("COD")
+        Assert.Empty(s.Saying(Sub() f.GridViewTableDetails.SetRowCellValue(codes().IndexOf("COD"), "cTERMS", "COD")))
+        Assert.Equal("COD", s.Scalar("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "COD"))
+        f.GridViewTableDetails.FocusedRowHandle = codes().IndexOf("C60")
+        Assert.Equal({"Warning! Deleting data from a Lookup Table may have an adverse affect on the system if data has been assigned to it. Are you sure?"}, s.Saying(Sub() Session.Click(f.btnDelRow)))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C60"))
+        Assert.DoesNotContain("C60", codes())
+        Assert.Contains("COD", codes())
+    End Sub
+
+    ' Lookup Maintenance saves a new country code whose home-code tick is left as it is.
+    <Fact>
+    Public Sub LookupMaintenanceSavesACountryCodeLeftUnticked()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "FR")
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Session.Click(f.btnSaveNew)))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "FR"))
+    End Sub
+
     ' Help Me's HelpDesk request, for a department whose request asks for a room, a printer and the
     ' software (a text, a list and a multiple choice, set up on Help Desk's Maintenance page): the
     ' job is logged with what was entered, and the user is told its number.
