@@ -204,6 +204,39 @@ Public Class SystemOptionsJobs
         Assert.Equal("0999", CStr(s.Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
 
+    ' Company Information's Invoice Admin page (only the full edition shows it; built here as the
+    ' page's loadTabs builds it): of three invoice options, the first is removed and a fourth is
+    ' added; it goes last, and each option keeps a place of its own.
+    <Fact>
+    Public Sub InvoiceAdminAddsAnOptionLastAfterOneIsRemoved()
+        Dim f As New frmInvoiceAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        Dim add = Sub(name As String)
+                      f.TextEdit1.Text = name
+                      f.TextEdit3.Text = name & " charge"
+                      f.CheckEdit1.Checked = False
+                      Assert.Empty(s.Saying(Sub() Session.Click(f.btnAdd)))
+                  End Sub
+        s.Boxes.Run(Sub() f.popControls())
+        For Each name In {"Carriage", "Fitting", "Survey"}
+            add(name)
+        Next
+        Dim names = Function() Enumerable.Range(0, f.GridView1.RowCount).Select(Function(i) CStr(f.GridView1.GetRowCellValue(i, "Name"))).ToList()
+        Assert.Equal({"Carriage", "Fitting", "Survey"}, names())
+        s.Boxes.Run(Sub() f.GridView1.FocusedRowHandle = 1)
+        s.Boxes.Run(Sub() f.GridView1.FocusedRowHandle = 0)
+        Assert.Equal("Carriage", f.TextEdit1.Text)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnDel)))
+        add("Disposal")
+        Assert.Equal({"Fitting", "Survey", "Disposal"}, names())
+        Dim rs = s.Sql("SELECT sName, iORDER FROM agINVOICEVALUES ORDER BY iORDER, sName")
+        Dim found As New List(Of String)
+        While Not rs.EOF
+            found.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
+            rs.MoveNext()
+        End While
+        Assert.Equal({"Fitting 0", "Survey 1", "Disposal 2"}, found)
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
