@@ -386,6 +386,41 @@ Public Class ManufacturingJobs
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 
+    ' Machine Management's Edit of a downtime, with no downtime listed for the group focused, does
+    ' nothing.
+    <Fact>
+    Public Sub MachineManagementEditsNothingWhenNoDowntimeIsListed()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(f.BtnAddGroup, "Routers", Nothing)
+        s.Boxes.Run(Sub() f.GVGroup.FocusedRowHandle = Enumerable.Range(0, f.GVGroup.RowCount).Single(Function(i) CStr(f.GVGroup.GetRowCellValue(i, "Machine Group")) = "Routers"))
+        Assert.Equal(0, f.GVDownTime.RowCount)
+        Assert.Empty(s.Clicking(f.BtnEditDT))
+        Assert.Equal(0, f.GVDownTime.RowCount)
+    End Sub
+
+    ' Machine Management shows a machine's downtime of several days on its calendar as one
+    ' appointment a day within the working day (09:00 to 17:00): from 16:00 on the 2nd to 10:00 on
+    ' the 4th gives the 2nd's last hour, the whole 3rd and the 4th's first hour.
+    <Fact>
+    Public Sub MachineManagementShowsDowntimeOfThreeDaysOnEachDay()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(f.BtnAddGroup, "Drills", Nothing)
+        AddInPopUp(f.BtnAddMac, "Drill", "Drills")
+        s.Boxes.Run(Sub() f.GVMachines.FocusedRowHandle = Enumerable.Range(0, f.GVMachines.RowCount).Single(Function(i) CStr(f.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = "Drill"))
+        s.Boxes.Run(Sub() f.chkSingleMachineDT.Checked = True)
+        f.DTStartDate.DateTime = New Date(2020, 3, 2)
+        f.DTStartTime.Time = New Date(2020, 3, 2, 16, 0, 0)
+        f.DTEndDate.DateTime = New Date(2020, 3, 4)
+        f.DTEndTime.Time = New Date(2020, 3, 4, 10, 0, 0)
+        f.DTDayStart.Time = New Date(2020, 3, 2, 9, 0, 0)
+        f.DTDayEnd.Time = New Date(2020, 3, 2, 17, 0, 0)
+        f.UpDowntimeCombo.SelectedItem = "Downtime"
+        f.TxtDTReason.Text = "Service"
+        Assert.Empty(s.Clicking(f.BtnNewDT))
+        Assert.Equal({"02/03 16:00-02/03 17:00", "03/03 09:00-03/03 17:00", "04/03 09:00-04/03 10:00"},
+                     f.DTSchedStore.Appointments.Items.Where(Function(a) a.Subject = "Drill: Service").OrderBy(Function(a) a.Start).Select(Function(a) a.Start.ToString("dd/MM HH:mm") & "-" & a.End.ToString("dd/MM HH:mm")))
+    End Sub
+
     ' Orders Awaiting Processing lists the live normal and service orders not yet processed.
     <Fact>
     Public Sub OrdersAwaitingProcessingListsLiveOrders()
@@ -689,6 +724,56 @@ Public Class ManufacturingJobs
         s.Boxes.Run(Sub() f.btrefresh.PerformClick())
         Assert.Equal(1, f.GVorders.RowCount)
         Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString, "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
+    End Sub
+
+    ' New Process List counts the area of each slot's colour, in square metres: that of the parts
+    ' listed and that of the parts still open on the machine planned (the Beam Saw's batch of White).
+    <Fact>
+    Public Sub NewProcessListCountsTheAreaOpenOnTheMachinePlanned()
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Assert.Equal("Beam Saw", f.planForSawDropDown.Text.Trim())
+        Assert.Equal(white.ToString, CStr(f.tbmon1.Tag))
+        Dim listed = Enumerable.Range(0, f.GVcutlist.RowCount).Where(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "COLORID")) = white.ToString).Sum(Function(i) CDbl(f.GVcutlist.GetRowCellValue(i, "X")) * CDbl(f.GVcutlist.GetRowCellValue(i, "Y")) * CDbl(f.GVcutlist.GetRowCellValue(i, "QTY")))
+        Dim onSaw = CDbl(s.Scalar("SELECT SUM(t.sX * t.sY * l.QTY) FROM s3SAWLIST l JOIN s3STOCKSTRUCTURE t ON t.sSTOCKID = l.PART JOIN agMACHINES m ON m.sSYSMACHINES = l.SAW WHERE RTRIM(m.sMNAME) = ? AND l.CUTSTATUS < 3 AND l.COLOUR = ?", "Beam Saw", white))
+        Assert.True(onSaw > 1000000)
+        Assert.Equal(Format((listed + onSaw) * 0.000001, "0.00"), f.tbcv1.Text)
+    End Sub
+
+    ' New Process List's Batch All Colours lists a part once for all its colours, and Send puts it on
+    ' a machine's list as a new batch linked to the orders it came from. (The machine is a sander of
+    ' its own group, which makes units of panels, so that the default group's queues stay as they are.)
+    <Fact>
+    Public Sub NewProcessListBatchesAPartOfAllColours()
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(m.BtnAddGroup, "Sanding", Nothing)
+        AddInPopUp(m.BtnAddMac, "Sander", "Sanding")
+        s.Boxes.Run(Sub() m.GVMachines.FocusedRowHandle = Enumerable.Range(0, m.GVMachines.RowCount).Single(Function(i) CStr(m.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = "Sander"))
+        For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}}
+            s.WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                                            Sub(d)
+                                                d.cboxType.SelectedValue = type.Code
+                                                d.BtnAdd.PerformClick()
+                                            End Sub)
+        Next
+        ' A normal order of one tall unit (three shelves), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-31", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() Pick(f.Groupcombo2, "Sanding"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = order.ToString)
+        f.GVorders.ClearSelection()
+        f.GVorders.SelectRow(row)
+        Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+        Assert.Equal({"Are you sure"}, s.Saying(Sub() Session.Click(f.cbbatchall)))
+        Assert.True(f.cbbatchall.Checked)
+        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
+        Assert.Equal({"MIXED COLOURS", "3"}, {"Colour", "QTY"}.Select(Function(c) Convert.ToString(f.GVcutlist.GetRowCellValue(part, c))))
+        Assert.Equal("Sander", f.SawToSendDropDown.Text.Trim())
+        Assert.Empty(s.Saying(Sub() f.tbsendtosaw.PerformClick()))
+        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.COLOUR = -1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Sander").Single()
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 
     ' Process Lists lists the normal live orders of the group's product types, due within the
