@@ -505,6 +505,23 @@ Public Class ManufacturingJobs
         Assert.Equal(item = "Machine Lists", f.PanelControl3.Visible)
     End Sub
 
+    ' Machine Lists, switched to a machine with nothing to process (of a group of two machines
+    ' added in Machine Management), says that no parts remain.
+    <Fact>
+    Public Sub MachineListsSayNoPartsRemainOnAMachineWithNone()
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(m.BtnAddGroup, "Routing", Nothing)
+        AddInPopUp(m.BtnAddMac, "Router A", "Routing")
+        AddInPopUp(m.BtnAddMac, "Router B", "Routing")
+        Dim f = Session.Find(Of frmMachines)(Open("Machine Lists"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.GroupCombo.SelectedItem = "Routing")
+        s.Boxes.Run(Sub() Pick(f.machineDropDown, "Router B"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(0, f.GridView2.RowCount)
+        Assert.Equal("0 parts remaining on list", f.lRemain.Text)
+    End Sub
+
     ' Batch Lists shows a queue per machine of the default group, with the Beam Saw's batch.
     <Fact>
     Public Sub BatchListsShowEachMachinesBatches()
@@ -535,7 +552,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Cutting 3 Parts, 0.42 m2 of material required"}, s.Saying(Sub() m.btProcessing.PerformClick()))
         Assert.Equal({"2"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         tick()
-        Assert.Empty(s.Saying(Sub() m.btProcessed.PerformClick()))
+        Assert.Equal({"No printers are installed."}, s.Saying(Sub() m.btProcessed.PerformClick()))
         Assert.Equal({"3"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
@@ -554,11 +571,11 @@ Public Class ManufacturingJobs
         Assert.Equal({"1"}, Rows("SELECT DISTINCT QUALITY FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
     End Sub
 
-    ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
+    ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused,
+    ' and the parts sent are listed at once.
     <Fact>
     Public Sub MissingPartsListsTheWeeksMissingParts()
-        ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
-        ' this minute only once the minute has passed)
+        ' (as its Send writes a part sent back as damaged, an hour ago)
         s.Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
@@ -568,6 +585,18 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbSend.PerformClick())
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
+        ' A base unit's parts (two panels and a door) sent back, in White, for the Beam Saw's batch,
+        ' are listed as soon as they are sent.
+        f.tbPartID.Text = "BU600"
+        Assert.Empty(s.Picking(Sub() f.btFind.PerformClick(), "BU600"))
+        s.Boxes.Run(Sub() Session.Invoke(f.tbColour, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.tbColour.SelectedItem = "White")
+        f.tbQTY.Text = "1"
+        s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.cbReason.SelectedItem = "Damaged")
+        f.txtBatchNo.Text = beamBatch
+        Assert.Equal({"Send missing parts to cutting list?", "The Missing Parts were Added to the List."}, s.Saying(Sub() f.tbSend.PerformClick()))
+        Assert.Equal({"DR600|1", "PN600|1", "PN600|2"}, f.lvMissing.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & "|" & i.SubItems(3).Text).OrderBy(Function(t) t))
     End Sub
 
     ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for
