@@ -490,6 +490,17 @@ Public Class ManufacturingJobs
         Assert.Equal(100.0, CDbl(f.gvColRank.GetRowCellValue(0, "RANK")))
     End Sub
 
+    ' New Process Planning's weekly capacity Update saves the capacity typed for the machine shown
+    ' (the Beam Saw's own 500) without a message.
+    <Fact>
+    Public Sub NewProcessPlanningUpdatesTheWeeklyCapacity()
+        Dim f = Session.Find(Of frmManuProcessPlan)(Open("New Process Planning", "Process Planning"))
+        Assert.Equal("Beam Saw", f.cutCapPlanDropDown.Text.Trim())
+        f.tbWeekCap.Text = "500"
+        Assert.Empty(s.Clicking(Session.All(Of Button)(f.tbWeekCap).Single()))
+        Assert.Equal({"500"}, Rows("SELECT sWEEKCAPACITY FROM agMACHINES WHERE RTRIM(sMNAME) = ?", "Beam Saw"))
+    End Sub
+
     ' Machine Lists and Machine Queues show the first machine's list of parts still to process: the
     ' Beam Saw's panels and doors.
     <Theory>
@@ -835,6 +846,41 @@ Public Class ManufacturingJobs
         Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
         Assert.DoesNotContain(order.ToString, f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
         Assert.Equal(0, f.lvCutList.Items.Count)
+    End Sub
+
+    ' Process Lists opens on the first machine's Monday plan, and its total adds up the shares of the
+    ' slots planned (the Beam Saw's one slot; the other five boxes stay blank).
+    <Fact>
+    Public Sub ProcessListsTotalsTheDaysPlan()
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        Assert.Equal("Beam Saw", f.planForSawDropDown.Text.Trim())
+        Assert.Equal("Gloss White", f.tbMon1.Text)
+        Assert.Equal({"", "", "", "", ""}, {f.tbMon2Perc.Text, f.tbMon3Perc.Text, f.tbMon4Perc.Text, f.tbMon5Perc.Text, f.tbMon6Perc.Text})
+        Assert.NotEqual("", f.tbMon1Perc.Text)
+        Assert.Equal(CInt(f.tbMon1Perc.Text).ToString, f.tbPlanTot.Text)
+    End Sub
+
+    ' Process Lists with Batch All ticked (Yes to its question) sends the exploded order's parts of
+    ' every colour to a machine as a new batch, and links the order to that batch.
+    <Fact>
+    Public Sub ProcessListsBatchAllLinksTheOrderToTheBatch()
+        ' A normal order of one base unit (two panels and a door), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-51", "NORMAL", "BU600", "1")
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = order.ToString)
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
+        Assert.Equal({"Are you sure"}, s.Saying(Sub() Session.Click(f.cbBatchAll)))
+        Assert.True(f.cbBatchAll.Checked)
+        Assert.Contains(Id("PN600").ToString, f.lvCutList.Items.Cast(Of ListViewItem)().Select(Function(i) Convert.ToString(i.SubItems(1).Tag)))
+        Pick(f.SawToSendDropDown, "Panel Saw")
+        Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+        Assert.Empty(s.Saying(Sub() f.tbSendToSaw.PerformClick()))
+        Dim batch = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+        Assert.Contains(order.ToString, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
+        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
