@@ -359,7 +359,7 @@ Partial Public Class frmNewTask
                 HyperLinkEdit1.Text = TextEdit5.Text
 
                 If lsbTaskType.SelectedValue = "Campaign" Then
-                    sSqlTask = "Update AGTASKADMIN SET taskAction = '" & s3GBCode.CheckString(cbTaskAction.SelectedText) _
+                    sSqlTask = "Update AGTASKADMIN SET taskAction = '" & s3GBCode.CheckString(cbTaskAction.Text) _
                     & "', documentName = '" & Replace(docName, "'", "''") & "', sysDocID = " & docID & " WHERE SYSTASKADMIN = " & sysID
                 End If
                 cmdObject.CommandText = sSqlTask
