@@ -341,6 +341,32 @@ Public Class BetaJobs
         Assert.Equal("Task assignments in this campaign: 3", p.lblProgress.Text)
     End Sub
 
+    ' Campaigns (C.R.M): a campaign (auto start ticked, as the screen offers it) set no longer to start
+    ' by itself and updated, then updated again as it is, tells of the change once in its history
+    ' and keeps no auto-start event.
+    <Fact>
+    Public Sub CampaignsTellOfAnAutoStartChangeOnce()
+        EnterShared()
+        InGroupOf(s.Main.nbiCRMCampaign)
+        Dim cs = Place(New frmCampaigns With {.myDad = s.Main}, s.Main.xtcMain, "CRM Campaigns", Sub(x) x.initPage())
+        s.Main.bCRMCampaigns = True
+        Dim f = Session.Find(Of frmNewCampaign)(cs.tbAddCampaign)
+        f.txtCampName.Text = "Autumn"
+        f.dtCampStart.DateTime = Today.AddDays(7)
+        f.dtCampEnd.DateTime = Today.AddDays(30)
+        f.lbCampTasks.SelectedItem = "Mail shot"
+        f.lbCampCustTasks.SelectedItem = "Follow-up call"
+        Assert.Empty(s.Clicking(f.btnAddCampaign))
+        Assert.True(f.chAutoStart.Checked)
+        f.chAutoStart.Checked = False
+        Assert.Equal({"Campaign updated successfully."}, s.Clicking(f.btnUpdate))
+        Assert.False(f.chAutoStart.Checked)
+        Assert.Equal({"Campaign updated successfully."}, s.Clicking(f.btnUpdate))
+        Dim id = s.Scalar("SELECT SYSCAMPAIGNID FROM AGCAMPAIGNS WHERE SCAMPAIGNNAME = ?", "Autumn")
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM AGCAMPAIGNHISTORY WHERE SYSCAMPAIGNID = ? AND sAction LIKE ?", id, "%no longer set to auto start%"))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM AGEVENTACTION WHERE IEVENTID = ?", id))
+    End Sub
+
     ' Sales New (Sales Orders): an order keyed (a customer, its delivery address, the order's
     ' information and two items), then made Live through its status button; Live before it has a
     ' customer is refused.

@@ -649,6 +649,21 @@ Public Class ManufacturingJobs
         Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
+    ' Veneers, Mullions, Specials & Sprayshop finds an order by its number (Enter in the find box),
+    ' due after the dates shown: both dates move to its delivery day, and the list shows the orders
+    ' due that day.
+    <Fact>
+    Public Sub VeneersFindsAnOrderByNumberOnItsDeliveryDay()
+        Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
+        Assert.True(f.dtpTo.Value.Date < deliveryDay)
+        f.txtFindOrder.Text = orders("LEG-1").ToString
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtFindOrder, {New KeyEventArgs(Keys.Enter)}))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({deliveryDay, deliveryDay}, {f.dtpFrom.Value.Date, f.dtpTo.Value.Date})
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
+    End Sub
+
     ' The fixture's orders (by customer's reference) a list of orders shows (SO and the number,
     ' then the carcass colour).
     Private Shared Function FixtureOrdersIn(ByVal list As ListView) As List(Of String)

@@ -250,6 +250,40 @@ Public Class SystemOptionsJobs
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
     End Sub
 
+    ' PDA User Setup: of three screens given to a PDA user, the middle one removed, the last moved
+    ' up changes place with the first (the orders left with a gap).
+    <Fact>
+    Public Sub PdaUserSetupMovesAScreenUpPastARemovedOne()
+        ' (the PDA screens come with the product: no screen of the program adds them)
+        For Each screen In {({"990101", "Goods In"}), ({"990102", "Picking"}), ({"990103", "Stock Check"})}
+            s.Sql("INSERT INTO agPDASCREENS (SYSPDASCREENS, sSCREEN, bSHOWPRODTYPES) VALUES (?, ?, 'False')", screen(0), screen(1))
+        Next
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        Dim admin = Function() Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        f.gvUser.FocusedRowHandle = admin()
+        Dim wasPda = CBool(f.gvUser.GetRowCellValue(admin(), "PDA"))
+        If Not wasPda Then s.Boxes.Run(Sub() Session.Click(f.btnSetAsPDAUser))
+        m = s.SysMenu()
+        f = s.Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        f.gvUser.FocusedRowHandle = admin()
+        Dim pick = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, name As String) view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Screen Name")) = name)
+        Dim n = s.Boxes.Said.Count
+        For Each name In {"Goods In", "Picking", "Stock Check"}
+            pick(f.gvPDAScreens, name)
+            s.Boxes.Run(Sub() Session.Click(f.btnAddScreen))
+        Next
+        pick(f.gvUserPDAScreens, "Picking")
+        s.Boxes.Run(Sub() Session.Click(f.btnRemoveScreen))
+        pick(f.gvUserPDAScreens, "Stock Check")
+        s.Boxes.Run(Sub() Session.Click(f.btnUp))
+        Assert.Equal({"Are you sure you want to remove the PDA screen from the user?"}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"Stock Check", "Goods In"}, Enumerable.Range(0, f.gvUserPDAScreens.RowCount).Select(Function(i) CStr(f.gvUserPDAScreens.GetRowCellValue(i, "Screen Name"))))
+        Assert.Equal(2, Count("SELECT COUNT(DISTINCT iORDER) FROM agPDASCREENSUSER WHERE iUSERID = ?", s.Main.UserId))
+        ' (the user left as the other jobs find it)
+        If Not wasPda Then s.Boxes.Run(Sub() Session.Click(f.btnSetAsPDAUser))
+    End Sub
+
     ' Bellerophon LIVE User Setup (which this edition hides) makes the user a LIVE user, with
     ' settings of their own.
     <Fact>
@@ -813,6 +847,20 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = s.Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
         Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' Task Admin's Move Up and Move Down, with no task picked in the list of tasks, leave the list
+    ' as it is.
+    <Fact>
+    Public Sub TaskAdminMovesNoTaskWhenNoneIsPicked()
+        Dim f = AddTask("Ring back")
+        Dim listed = Function() Enumerable.Range(0, f.lbTasks.ItemCount).Select(Function(i) CStr(f.lbTasks.GetItemValue(i))).ToList()
+        Dim before = listed()
+        Assert.Contains("Ring back", before)
+        f.lbTasks.SelectedIndex = -1
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton11))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton10))
+        Assert.Equal(before, listed())
     End Sub
 
     ' Task Flow Chart draws a box for each customer task (one added on Task Admin).
