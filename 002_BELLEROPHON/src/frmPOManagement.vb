@@ -429,9 +429,8 @@ Partial Public Class frmPOManagement
     Private Sub CalcPeriodNo()
         Dim I As Integer
         Dim myRecordset As New ADODB.Recordset
-        ' The round trip through a date-only string drops the time of day. A date equal to
-        ' pPERIODEND therefore still falls inside the period.
-        Dim myDate As Date = Format(Now(), "dd/MM/yyyy")
+        ' Dropping the time of day keeps a date equal to pPERIODEND inside the period.
+        Dim myDate As Date = Now.Date
         Dim myQuery As String = "SELECT * FROM s3ACCOUNTPERIODS"
         myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
         If myRecordset.RecordCount > 0 Then
