@@ -15,7 +15,7 @@ Partial Public Class frmPONew
         Dim myRs As New ADODB.Recordset
         Dim myDate As Date
         ' Drops the time of day, so today still matches when it equals pPERIODEND.
-        myDate = CDate(Format(DateAndTime.Now, "dd/MM/yyyy"))
+        myDate = DateAndTime.Now.Date
         Dim myCommand As String = "SELECT * FROM s3ACCOUNTPERIODS"
         myRs.Open(myCommand, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRs.RecordCount > 0 Then
