@@ -67,9 +67,8 @@ Partial Public Class myAnalysisMenu
         Dim Counter As Integer
         Dim myDate As Date
         Dim myRs As New ADODB.Recordset
-        ' Going through a date-only string drops the time of day, so a period ending today still
-        ' matches its end date.
-        myDate = Format(Now, "dd/MM/yyyy")
+        ' Dropping the time of day lets a period ending today still match its end date.
+        myDate = Now.Date
         Dim mySQL = "SELECT * FROM s3ACCOUNTPERIODS"
         ' Cursor type 1 is a keyset cursor, which gives a usable RecordCount for the loops below.
         myRs.Open(mySQL, myDad.myConnection, 1, -1)
