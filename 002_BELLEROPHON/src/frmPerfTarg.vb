@@ -116,9 +116,8 @@ Public Class frmPerfTarg
         CalcYear = ""
         Dim myNewRecordset As New ADODB.Recordset
         Dim SQLSTRING = "SELECT * FROM s3ACCOUNTPERIODS"
-        ' Going through a date-only string drops the time of day, so today still falls inside a
-        ' period that ends today.
-        datBookDate = Format(Now, "dd/MM/yyyy")
+        ' Dropping the time of day keeps today inside a period that ends today.
+        datBookDate = Now.Date
         ' Cursor type 1 is a keyset cursor, which reports RecordCount. The loop below relies on
         ' that count.
         myNewRecordset.Open(SQLSTRING, myDad.myConnection, 1)
