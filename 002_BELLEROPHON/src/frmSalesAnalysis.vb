@@ -721,9 +721,8 @@ Public Class frmSalesAnalysis
         Dim myRS As New Recordset
         Dim ii As Integer
         Dim rudate As Date
-        ' The round trip through a dd/MM/yyyy string drops the time of day. Converting the string
-        ' back to Date relies on the current culture reading the day first.
-        rudate = Format(Now, "dd/MM/yyyy")
+        ' Dropping the time of day keeps today inside a period that ends today.
+        rudate = Now.Date
         mySQL = "SELECT * FROM s3ACCOUNTPERIODS"
         ' A keyset cursor is needed for RecordCount; a forward-only cursor reports -1 and neither
         ' loop would run.
