@@ -66,7 +66,7 @@ Partial Public Class frmSalesOrdsNew
         Dim tmpRS As New ADODB.Recordset
         Dim myCurrDate As Date
 
-        myCurrDate = Format(Now, "dd/MM/yyyy")
+        myCurrDate = Now.Date
         CalcPeriodNo = 0
         tmpRS.Open("SELECT * FROM s3ACCOUNTPERIODS", myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
