@@ -670,6 +670,52 @@ Public Class StockJobs
         Assert.Equal({po & " - REF-A"}, supplierNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
     End Sub
 
+    ' All PO's: a line of an ordered purchase order is un-ordered (Un-Order Item, confirmed), then the
+    ' whole order (Un-Order, confirmed): the range's stock on order goes back by the line's quantity
+    ' once, not a second time for the line already un-ordered.
+    <Fact>
+    Public Sub AllPOsUnOrdersALineThenTheOrderTakingItsStockOffOrderOnce()
+        Dim id = StockItemWithARange(88, "LATCH8", "Latch")
+        Supplier("LAT", "Latch Supplies")
+        StockSupplier("LATCH8", "Latch", "Latch Supplies", "LT-8", "Latch 8", "1", "1")
+        Dim po = PurchaseOrder("Latch Supplies", "LATCH8", 4, "LAT-4")
+        Assert.Equal("4", s.Scalar("SELECT sONORDER FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiAllPO.PerformClick())
+        Dim f = Session.Find(Of frmPOAll)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefresh.PerformClick())   ' (the tab may be open from before)
+        s.Boxes.Run(Sub() f.lviewPOList.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = po).Selected = True)
+        s.Boxes.Run(Sub() f.lviewItems.Items(0).Selected = True)
+        Assert.Equal({"Un-Order the Selected Item?", "Item Un-Ordered."}, s.Saying(Sub() f.btnUnOrdItem.PerformClick()))
+        Assert.Equal("0", s.Scalar("SELECT sONORDER FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+        Assert.Equal({"Mark this P.O. as Un-Ordered?", "The P.O.'s Ordered Status was Changed."}, s.Saying(Sub() f.btnUnOrder.PerformClick()))
+        Assert.Equal("0", s.Scalar("SELECT sONORDER FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id))
+    End Sub
+
+    ' PO Invoicing, by the date ordered (From a week ago, To today, as it opens), lists an order
+    ' placed today; its line, of nothing invoiced yet, is not ticked paid by a click on its Pay box.
+    <Fact>
+    Public Sub POInvoicingListsAnOrderPlacedTodayAndPaysNoLineNotInvoiced()
+        StockItemWithARange(89, "CATCH8", "Catch")
+        Supplier("CAT", "Catch Supplies")
+        StockSupplier("CATCH8", "Catch", "Catch Supplies", "CT-8", "Catch 8", "1", "1")
+        Dim po = PurchaseOrder("Catch Supplies", "CATCH8", 2, "CAT-2")
+        Dim f = Session.Find(Of frmPOInv)(s.OpenFresh("Finance", "PO Invoicing"))
+        s.Boxes.Run(Sub() f.rgDateOpts.SelectedIndex = 1)
+        Assert.Empty(s.Saying(Sub() f.btnRefresh.PerformClick()))
+        Assert.Contains(po, Enumerable.Range(0, f.gvPOs.RowCount).Select(Function(i) CStr(f.gvPOs.GetRowCellValue(i, "PO No"))))
+        s.Boxes.Run(Sub() f.gvPOs.FocusedRowHandle = Enumerable.Range(0, f.gvPOs.RowCount).Single(Function(i) CStr(f.gvPOs.GetRowCellValue(i, "PO No")) = po))
+        Assert.Equal(1, f.gvItems.RowCount)
+        Assert.Equal("0", CStr(f.gvItems.GetRowCellValue(0, "Inv Qty")))
+        Dim table = f.gcItems.Controls.OfType(Of DataGridView)().Single()
+        Dim cell = table.Rows(0).Cells.Cast(Of DataGridViewCell)().Single(Function(c) c.OwningColumn.DataPropertyName = "Pay")
+        Assert.Empty(s.Saying(Sub()
+                                  table.CurrentCell = cell
+                                  GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {New DataGridViewCellEventArgs(cell.ColumnIndex, 0)})
+                              End Sub))
+        Assert.False(CBool(f.gvItems.GetRowCellValue(0, "Pay")))
+    End Sub
+
     ' Route Maintenance adds a route type to the default machine group and lists it; a route type
     ' with no name is refused.
     <Fact>
