@@ -880,6 +880,27 @@ Public Class FinanceJobs
         Assert.Equal({"Workshop", "True"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
     End Sub
 
+    ' Purchasing > Cost Centres: an account code added, then set as the default (a right-click on
+    ' its row, Set as Default), becomes the default account code; the default cost centre the
+    ' program uses stays the one it was.
+    <Fact>
+    Public Sub CostCentresSetsADefaultAccountCodeAndKeepsTheDefaultCostCentre()
+        EnterPurchasing()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiCostCentres.PerformClick())
+        Dim f = Session.Find(Of frmPOCostCentres)(menu.xtcPurchasing.SelectedTabPage)
+        s.Boxes.Run(Sub() f.btnRefAccCodes.PerformClick())   ' (the tab may be open from before)
+        f.txtAccCode.Text = "5150"
+        f.txtAccDesc.Text = "Tools"
+        Assert.Empty(s.Saying(Sub() f.btnAddNewAcc.PerformClick()))
+        Dim costCentre = s3GBCode.cnstDefCostCentre
+        s.Boxes.Run(Sub() f.gvACodes.FocusedRowHandle = Enumerable.Range(0, f.gvACodes.RowCount).Single(Function(i) CStr(f.gvACodes.GetRowCellValue(i, "Code")) = "5150"))
+        s.Boxes.Run(Sub() Session.Invoke(f.gcACodes, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
+        Assert.Empty(s.Saying(Sub() f.BarButtonItem1.PerformClick()))
+        Assert.Equal("True", s.Scalar("SELECT bDEFAULT FROM s3COSTCENTRECODES WHERE sACCNO = ?", "5150"))
+        Assert.Equal(costCentre, s3GBCode.cnstDefCostCentre)
+    End Sub
+
     ' Purchasing > Old PO Collation for History lists the live order awaiting delivery on the day
     ' picked; a click on it shows its order levels and outlet, and its three lines (the bought-in
     ' hinges, keyed with the others, among them).
