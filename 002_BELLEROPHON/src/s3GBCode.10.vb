@@ -157,7 +157,7 @@ Partial Module s3GBCode
         Dim myDec As Double
         Dim iNum As Integer
         RoundUp = 0
-        iPos = InStr(myVal.ToString, ".", CompareMethod.Text)
+        iPos = InStr(myVal.ToString, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, CompareMethod.Text)
         If iPos <> 0 Then
             myDec = CDbl(Mid(myVal.ToString, iPos, Len(myVal.ToString)))
             iNum = CInt(Left(myVal.ToString, iPos - 1))
