@@ -713,6 +713,58 @@ Public Class FinanceJobs
         Assert.Equal("True", CStr(s.Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
     End Sub
 
+    ' PO Collation, Collated for two ticked orders of the same cabinet (its carcass kit of legs in
+    ' their bills of materials, as above): Create Collated (Yes) collates the legs against the leg's
+    ' supplier; on the Retail tab, with a delivery date requested, Generate (Yes) saves the purchase
+    ' order, and the collated lines it buys are marked ordered with who ordered them and when.
+    <Fact>
+    Public Sub PoCollationCollatedPOMarksWhoOrderedItsLines()
+        EnterPurchasing()
+        For Each part In {({"939640", "BASE901", "Base unit 901", "True"}), ({"939641", "KIT901", "Carcass kit 901", "True"}), ({"939642", "LEG101", "Cabinet leg 101", "False"})}
+            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?)", part(0), part(0), part(1), part(2), part(2), 930001, part(3))
+        Next
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939643, 939640, 939641, 1)
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939644, 939641, 939642, 4)
+        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939645, 939642, 930004, 3, 2)
+        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            939646, supplier, 939645, "TC-L2", "Leg 101mm", 2.5, 2, 5, 1, 1)
+        s.Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939647, supplier, 930004, 939642, "True")
+        EnterSelling()
+        Sellable(939640, 300)
+        Dim ords = {LiveOrder("Ash Homes", "Kitchen 21", more:={"BASE901", "1"}), LiveOrder("Birch Homes", "Kitchen 22", more:={"BASE901", "1"})}
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiPOColl.PerformClick())
+        Dim f = Session.Find(Of frmPOCollation1)(menu.xtcPurchasing.SelectedTabPage)
+        f.dtpTo.Value = SharedRoute()
+        f.dtpFrom.Value = SharedRoute()
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        For Each i In f.lviewFactOrders.Items.Cast(Of ListViewItem)()
+            i.Checked = ords.Any(Function(o) i.Text = "SO" & o)
+        Next
+        ' (Collated ticks the items for stock only: the items to order ticked too; Single, with its
+        ' item types, picked again afterwards, as the other cases find the screen)
+        f.rbCollated.Checked = True
+        f.chkbToOrder.Checked = True
+        Dim n = s.Boxes.Said.Count
+        Dim said As List(Of String)
+        Try
+            s.Boxes.Run(Sub() f.btnCollate.PerformClick())
+            Assert.Equal({"Timber Co"}, f.lviewRetSummary.CheckedItems.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            s.Boxes.Run(Sub() f.tcCollated.SelectedTab = f.tpRetail)
+            s.Boxes.Run(Sub() f.chkRetDelDate.Checked = True)
+            s.Boxes.Run(Sub() f.btnGenerateRetail.PerformClick())
+            said = s.Boxes.Said.Skip(n).ToList()
+        Finally
+            f.rbSingle.Checked = True
+        End Try
+        Assert.StartsWith("Purchase Order(s) Created and Awaiting Authorisation." & vbNewLine & "P.O. No's ", said.Last())
+        Dim po = said.Last().Split(" "c).Last()
+        Dim rs = s.Sql("SELECT s3POLINE.pCODE, s3POLINE.pQTY FROM s3POLINE WHERE s3POLINE.pPONO = ?", po)
+        Assert.Equal({"TC-L2", "8"}, Enumerable.Range(0, 2).Select(Function(i) CStr(rs.Fields(i).Value)))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3POCOLLATION WHERE POID = ? AND USERIDORD = ? AND DATETIMEORD IS NOT NULL", po, s.Main.UserId))
+        Assert.Equal("True", CStr(s.Sql("SELECT ITEMORDERED FROM s3POCOLLATION WHERE POID = ?", po).Fields(0).Value))
+    End Sub
+
     ' Customers (as Finance opens it): New, every box filled in but the post code when asked,
     ' the first of each list (picked afresh: New empties the boxes), the customer type named; Save
     ' New, Yes. (Its credit code and manager code lists are kept in System Options > Lookup
