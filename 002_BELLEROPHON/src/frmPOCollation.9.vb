@@ -109,7 +109,7 @@ Partial Public Class frmPOCollation
                 End If
                 rstNotes.Close()
             Catch Myerr As Exception
-
+                If rstNotes.State = ObjectStateEnum.adStateOpen Then rstNotes.Close()
             End Try
         End If
     End Sub
@@ -144,10 +144,10 @@ Partial Public Class frmPOCollation
                     myResult = s3GBCode.GetText("sACTDATE", "s3ORDERINFO", "sORDERID=" & lblOrderNo.Text, myDad)
                     If (myResult <> "") Then
                         myOrderDate = CType(myResult, Date)
-                        myOrderDate = Format(myOrderDate, "dd/MM/yyyy")
+                        myOrderDate = myOrderDate.Date
                     End If
 
-                    If (Format(dtpItemDelDate.Value, "dd/MM/yyyy") >= myOrderDate) Then
+                    If (dtpItemDelDate.Value.Date >= myOrderDate) Then
                         If s3GBCode.cMsgBox("Yes", "No", "The Requested Delivery Date for the PO will be after or on the same day as the Delivery Date of the Order. Continue with this?", "Please Confirm", False, False) = 1 Then
                             bGo = True
                         Else
