@@ -386,6 +386,41 @@ Public Class ManufacturingJobs
         Assert.Equal({"Edger 1|Edgers", "Saw 1|Saws"}, Rows("SELECT m.sMNAME, g.sGROUPNAME FROM agMACHINES m JOIN agMACHINEGROUPS g ON g.sSYSMACHINEGROUPS = m.sGROUPID WHERE m.sMNAME LIKE '% 1' ORDER BY 1"))
     End Sub
 
+    ' Machine Management's Edit of a downtime, with no downtime listed for the group focused, does
+    ' nothing.
+    <Fact>
+    Public Sub MachineManagementEditsNothingWhenNoDowntimeIsListed()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(f.BtnAddGroup, "Routers", Nothing)
+        s.Boxes.Run(Sub() f.GVGroup.FocusedRowHandle = Enumerable.Range(0, f.GVGroup.RowCount).Single(Function(i) CStr(f.GVGroup.GetRowCellValue(i, "Machine Group")) = "Routers"))
+        Assert.Equal(0, f.GVDownTime.RowCount)
+        Assert.Empty(s.Clicking(f.BtnEditDT))
+        Assert.Equal(0, f.GVDownTime.RowCount)
+    End Sub
+
+    ' Machine Management shows a machine's downtime of several days on its calendar as one
+    ' appointment a day within the working day (09:00 to 17:00): from 16:00 on the 2nd to 10:00 on
+    ' the 4th gives the 2nd's last hour, the whole 3rd and the 4th's first hour.
+    <Fact>
+    Public Sub MachineManagementShowsDowntimeOfThreeDaysOnEachDay()
+        Dim f = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(f.BtnAddGroup, "Drills", Nothing)
+        AddInPopUp(f.BtnAddMac, "Drill", "Drills")
+        s.Boxes.Run(Sub() f.GVMachines.FocusedRowHandle = Enumerable.Range(0, f.GVMachines.RowCount).Single(Function(i) CStr(f.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = "Drill"))
+        s.Boxes.Run(Sub() f.chkSingleMachineDT.Checked = True)
+        f.DTStartDate.DateTime = New Date(2020, 3, 2)
+        f.DTStartTime.Time = New Date(2020, 3, 2, 16, 0, 0)
+        f.DTEndDate.DateTime = New Date(2020, 3, 4)
+        f.DTEndTime.Time = New Date(2020, 3, 4, 10, 0, 0)
+        f.DTDayStart.Time = New Date(2020, 3, 2, 9, 0, 0)
+        f.DTDayEnd.Time = New Date(2020, 3, 2, 17, 0, 0)
+        f.UpDowntimeCombo.SelectedItem = "Downtime"
+        f.TxtDTReason.Text = "Service"
+        Assert.Empty(s.Clicking(f.BtnNewDT))
+        Assert.Equal({"02/03 16:00-02/03 17:00", "03/03 09:00-03/03 17:00", "04/03 09:00-04/03 10:00"},
+                     f.DTSchedStore.Appointments.Items.Where(Function(a) a.Subject = "Drill: Service").OrderBy(Function(a) a.Start).Select(Function(a) a.Start.ToString("dd/MM HH:mm") & "-" & a.End.ToString("dd/MM HH:mm")))
+    End Sub
+
     ' Orders Awaiting Processing lists the live normal and service orders not yet processed.
     <Fact>
     Public Sub OrdersAwaitingProcessingListsLiveOrders()
@@ -455,6 +490,17 @@ Public Class ManufacturingJobs
         Assert.Equal(100.0, CDbl(f.gvColRank.GetRowCellValue(0, "RANK")))
     End Sub
 
+    ' New Process Planning's weekly capacity Update saves the capacity typed for the machine shown
+    ' (the Beam Saw's own 500) without a message.
+    <Fact>
+    Public Sub NewProcessPlanningUpdatesTheWeeklyCapacity()
+        Dim f = Session.Find(Of frmManuProcessPlan)(Open("New Process Planning", "Process Planning"))
+        Assert.Equal("Beam Saw", f.cutCapPlanDropDown.Text.Trim())
+        f.tbWeekCap.Text = "500"
+        Assert.Empty(s.Clicking(Session.All(Of Button)(f.tbWeekCap).Single()))
+        Assert.Equal({"500"}, Rows("SELECT sWEEKCAPACITY FROM agMACHINES WHERE RTRIM(sMNAME) = ?", "Beam Saw"))
+    End Sub
+
     ' Machine Lists and Machine Queues show the first machine's list of parts still to process: the
     ' Beam Saw's panels and doors.
     <Theory>
@@ -468,6 +514,23 @@ Public Class ManufacturingJobs
         Assert.Equal("6 parts remaining on list", f.lRemain.Text)
         Assert.Equal(2, f.GridView2.RowCount)
         Assert.Equal(item = "Machine Lists", f.PanelControl3.Visible)
+    End Sub
+
+    ' Machine Lists, switched to a machine with nothing to process (of a group of two machines
+    ' added in Machine Management), says that no parts remain.
+    <Fact>
+    Public Sub MachineListsSayNoPartsRemainOnAMachineWithNone()
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(m.BtnAddGroup, "Routing", Nothing)
+        AddInPopUp(m.BtnAddMac, "Router A", "Routing")
+        AddInPopUp(m.BtnAddMac, "Router B", "Routing")
+        Dim f = Session.Find(Of frmMachines)(Open("Machine Lists"))
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() f.GroupCombo.SelectedItem = "Routing")
+        s.Boxes.Run(Sub() Pick(f.machineDropDown, "Router B"))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal(0, f.GridView2.RowCount)
+        Assert.Equal("0 parts remaining on list", f.lRemain.Text)
     End Sub
 
     ' Batch Lists shows a queue per machine of the default group, with the Beam Saw's batch.
@@ -500,7 +563,7 @@ Public Class ManufacturingJobs
         Assert.Equal({"Cutting 3 Parts, 0.42 m2 of material required"}, s.Saying(Sub() m.btProcessing.PerformClick()))
         Assert.Equal({"2"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         tick()
-        Assert.Empty(s.Saying(Sub() m.btProcessed.PerformClick()))
+        Assert.Equal({"No printers are installed."}, s.Saying(Sub() m.btProcessed.PerformClick()))
         Assert.Equal({"3"}, Rows("SELECT DISTINCT CUTSTATUS FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
         Dim n = s.Boxes.Said.Count
         Dim f = Session.Find(Of frmQualityControl)(Open("Quality Control"))
@@ -519,11 +582,11 @@ Public Class ManufacturingJobs
         Assert.Equal({"1"}, Rows("SELECT DISTINCT QUALITY FROM s3SAWLIST WHERE BATCHNO = ?", panelBatch))
     End Sub
 
-    ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused.
+    ' Missing Parts lists the parts sent back in the last seven days; sending with no colour is refused,
+    ' and the parts sent are listed at once.
     <Fact>
     Public Sub MissingPartsListsTheWeeksMissingParts()
-        ' (as its Send writes a part sent back as damaged, an hour ago: the list shows a part sent
-        ' this minute only once the minute has passed)
+        ' (as its Send writes a part sent back as damaged, an hour ago)
         s.Sql("INSERT INTO s3MISSINGLIST (COLORID, PARTID, QTY, BATCHNO, sUSER, sTIME, REASON, RANGEID) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
             white, Id("PN600"), 1, beamBatch, 1, Now.AddHours(-1).ToString("MM/dd/yyyy HH:mm:ss"), "1", 0)
         Dim f = Session.Find(Of frmMillMiss)(Open("Missing Parts"))
@@ -533,6 +596,18 @@ Public Class ManufacturingJobs
         Dim n = s.Boxes.Said.Count
         s.Boxes.Run(Sub() f.tbSend.PerformClick())
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
+        ' A base unit's parts (two panels and a door) sent back, in White, for the Beam Saw's batch,
+        ' are listed as soon as they are sent.
+        f.tbPartID.Text = "BU600"
+        Assert.Empty(s.Picking(Sub() f.btFind.PerformClick(), "BU600"))
+        s.Boxes.Run(Sub() Session.Invoke(f.tbColour, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.tbColour.SelectedItem = "White")
+        f.tbQTY.Text = "1"
+        s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+        s.Boxes.Run(Sub() f.cbReason.SelectedItem = "Damaged")
+        f.txtBatchNo.Text = beamBatch
+        Assert.Equal({"Send missing parts to cutting list?", "The Missing Parts were Added to the List."}, s.Saying(Sub() f.tbSend.PerformClick()))
+        Assert.Equal({"DR600|1", "PN600|1", "PN600|2"}, f.lvMissing.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & "|" & i.SubItems(3).Text).OrderBy(Function(t) t))
     End Sub
 
     ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for
@@ -571,6 +646,21 @@ Public Class ManufacturingJobs
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
+    End Sub
+
+    ' Veneers, Mullions, Specials & Sprayshop finds an order by its number (Enter in the find box),
+    ' due after the dates shown: both dates move to its delivery day, and the list shows the orders
+    ' due that day.
+    <Fact>
+    Public Sub VeneersFindsAnOrderByNumberOnItsDeliveryDay()
+        Dim f = Session.Find(Of frmMulVan)(Open("Veneers, Mullions, Specials & Sprayshop", "Veneers,Mullions,Specials & Sprayshop"))
+        Assert.True(f.dtpTo.Value.Date < deliveryDay)
+        f.txtFindOrder.Text = orders("LEG-1").ToString
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtFindOrder, {New KeyEventArgs(Keys.Enter)}))
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({deliveryDay, deliveryDay}, {f.dtpFrom.Value.Date, f.dtpTo.Value.Date})
         Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
@@ -691,6 +781,56 @@ Public Class ManufacturingJobs
         Assert.Equal({"Acme Kitchens", orders("LEG-1").ToString, "White", "KITCHEN"}, {"Customer Name", "Order No", "Colour", "TYPE"}.Select(Function(c) Convert.ToString(f.GVorders.GetRowCellValue(0, c))))
     End Sub
 
+    ' New Process List counts the area of each slot's colour, in square metres: that of the parts
+    ' listed and that of the parts still open on the machine planned (the Beam Saw's batch of White).
+    <Fact>
+    Public Sub NewProcessListCountsTheAreaOpenOnTheMachinePlanned()
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Assert.Equal("Beam Saw", f.planForSawDropDown.Text.Trim())
+        Assert.Equal(white.ToString, CStr(f.tbmon1.Tag))
+        Dim listed = Enumerable.Range(0, f.GVcutlist.RowCount).Where(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "COLORID")) = white.ToString).Sum(Function(i) CDbl(f.GVcutlist.GetRowCellValue(i, "X")) * CDbl(f.GVcutlist.GetRowCellValue(i, "Y")) * CDbl(f.GVcutlist.GetRowCellValue(i, "QTY")))
+        Dim onSaw = CDbl(s.Scalar("SELECT SUM(t.sX * t.sY * l.QTY) FROM s3SAWLIST l JOIN s3STOCKSTRUCTURE t ON t.sSTOCKID = l.PART JOIN agMACHINES m ON m.sSYSMACHINES = l.SAW WHERE RTRIM(m.sMNAME) = ? AND l.CUTSTATUS < 3 AND l.COLOUR = ?", "Beam Saw", white))
+        Assert.True(onSaw > 1000000)
+        Assert.Equal(Format((listed + onSaw) * 0.000001, "0.00"), f.tbcv1.Text)
+    End Sub
+
+    ' New Process List's Batch All Colours lists a part once for all its colours, and Send puts it on
+    ' a machine's list as a new batch linked to the orders it came from. (The machine is a sander of
+    ' its own group, which makes units of panels, so that the default group's queues stay as they are.)
+    <Fact>
+    Public Sub NewProcessListBatchesAPartOfAllColours()
+        Dim m = Session.Find(Of frmMachineManagement)(Open("Machine Management"))
+        AddInPopUp(m.BtnAddGroup, "Sanding", Nothing)
+        AddInPopUp(m.BtnAddMac, "Sander", "Sanding")
+        s.Boxes.Run(Sub() m.GVMachines.FocusedRowHandle = Enumerable.Range(0, m.GVMachines.RowCount).Single(Function(i) CStr(m.GVMachines.GetRowCellValue(i, "Machine Name")).Trim() = "Sander"))
+        For Each type In {New With {.Button = m.BtnAddProd, .Code = "1"}, New With {.Button = m.BtnAddPart, .Code = "2"}}
+            s.WithDialog(Of frmMachinesPopUp)(Sub() type.Button.PerformClick(),
+                                            Sub(d)
+                                                d.cboxType.SelectedValue = type.Code
+                                                d.BtnAdd.PerformClick()
+                                            End Sub)
+        Next
+        ' A normal order of one tall unit (three shelves), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-31", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        s.Boxes.Run(Sub() Pick(f.Groupcombo2, "Sanding"))
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        Dim row = Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = order.ToString)
+        f.GVorders.ClearSelection()
+        f.GVorders.SelectRow(row)
+        Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+        Assert.Equal({"Are you sure"}, s.Saying(Sub() Session.Click(f.cbbatchall)))
+        Assert.True(f.cbbatchall.Checked)
+        Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
+        Assert.Equal({"MIXED COLOURS", "3"}, {"Colour", "QTY"}.Select(Function(c) Convert.ToString(f.GVcutlist.GetRowCellValue(part, c))))
+        Assert.Equal("Sander", f.SawToSendDropDown.Text.Trim())
+        Assert.Empty(s.Saying(Sub() f.tbsendtosaw.PerformClick()))
+        Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.COLOUR = -1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Sander").Single()
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+    End Sub
+
     ' Process Lists lists the normal live orders of the group's product types, due within the
     ' weeks to pull, that are past their amend period and not yet processed.
     <Fact>
@@ -721,6 +861,41 @@ Public Class ManufacturingJobs
         Dim f = Session.Find(Of frmManuCutList)(s.Main.xtcMain.SelectedTabPage)
         Assert.DoesNotContain(order.ToString, f.lvOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(2).Value)))
         Assert.Equal(0, f.lvCutList.Items.Count)
+    End Sub
+
+    ' Process Lists opens on the first machine's Monday plan, and its total adds up the shares of the
+    ' slots planned (the Beam Saw's one slot; the other five boxes stay blank).
+    <Fact>
+    Public Sub ProcessListsTotalsTheDaysPlan()
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        Assert.Equal("Beam Saw", f.planForSawDropDown.Text.Trim())
+        Assert.Equal("Gloss White", f.tbMon1.Text)
+        Assert.Equal({"", "", "", "", ""}, {f.tbMon2Perc.Text, f.tbMon3Perc.Text, f.tbMon4Perc.Text, f.tbMon5Perc.Text, f.tbMon6Perc.Text})
+        Assert.NotEqual("", f.tbMon1Perc.Text)
+        Assert.Equal(CInt(f.tbMon1Perc.Text).ToString, f.tbPlanTot.Text)
+    End Sub
+
+    ' Process Lists with Batch All ticked (Yes to its question) sends the exploded order's parts of
+    ' every colour to a machine as a new batch, and links the order to that batch.
+    <Fact>
+    Public Sub ProcessListsBatchAllLinksTheOrderToTheBatch()
+        ' A normal order of one base unit (two panels and a door), keyed and taken live.
+        Dim order = KeyLiveOrder("LEG-51", "NORMAL", "BU600", "1")
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = order.ToString)
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        s.Boxes.Run(Sub() f.btExplodeOrders.PerformClick())
+        Assert.Equal({"Are you sure"}, s.Saying(Sub() Session.Click(f.cbBatchAll)))
+        Assert.True(f.cbBatchAll.Checked)
+        Assert.Contains(Id("PN600").ToString, f.lvCutList.Items.Cast(Of ListViewItem)().Select(Function(i) Convert.ToString(i.SubItems(1).Tag)))
+        Pick(f.SawToSendDropDown, "Panel Saw")
+        Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+        Assert.Empty(s.Saying(Sub() f.tbSendToSaw.PerformClick()))
+        Dim batch = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+        Assert.Contains(order.ToString, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", batch))
+        Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a

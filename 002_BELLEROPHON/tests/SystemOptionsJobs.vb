@@ -204,6 +204,39 @@ Public Class SystemOptionsJobs
         Assert.Equal("0999", CStr(s.Sql("SELECT ITELNUMBER FROM AGCOMPANYINFORMATION WHERE SCOMPANYNAME = ?", "Acme Ltd").Fields(0).Value))
     End Sub
 
+    ' Company Information's Invoice Admin page (only the full edition shows it; built here as the
+    ' page's loadTabs builds it): of three invoice options, the first is removed and a fourth is
+    ' added; it goes last, and each option keeps a place of its own.
+    <Fact>
+    Public Sub InvoiceAdminAddsAnOptionLastAfterOneIsRemoved()
+        Dim f As New frmInvoiceAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        Dim add = Sub(name As String)
+                      f.TextEdit1.Text = name
+                      f.TextEdit3.Text = name & " charge"
+                      f.CheckEdit1.Checked = False
+                      Assert.Empty(s.Saying(Sub() Session.Click(f.btnAdd)))
+                  End Sub
+        s.Boxes.Run(Sub() f.popControls())
+        For Each name In {"Carriage", "Fitting", "Survey"}
+            add(name)
+        Next
+        Dim names = Function() Enumerable.Range(0, f.GridView1.RowCount).Select(Function(i) CStr(f.GridView1.GetRowCellValue(i, "Name"))).ToList()
+        Assert.Equal({"Carriage", "Fitting", "Survey"}, names())
+        s.Boxes.Run(Sub() f.GridView1.FocusedRowHandle = 1)
+        s.Boxes.Run(Sub() f.GridView1.FocusedRowHandle = 0)
+        Assert.Equal("Carriage", f.TextEdit1.Text)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnDel)))
+        add("Disposal")
+        Assert.Equal({"Fitting", "Survey", "Disposal"}, names())
+        Dim rs = s.Sql("SELECT sName, iORDER FROM agINVOICEVALUES ORDER BY iORDER, sName")
+        Dim found As New List(Of String)
+        While Not rs.EOF
+            found.Add(CStr(rs.Fields(0).Value) & " " & CStr(rs.Fields(1).Value))
+            rs.MoveNext()
+        End While
+        Assert.Equal({"Fitting 0", "Survey 1", "Disposal 2"}, found)
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
@@ -215,6 +248,40 @@ Public Class SystemOptionsJobs
         Assert.Empty(s.Boxes.Said.Skip(n))
         Assert.True(CBool(s.Sql("SELECT PDAUSER FROM s3STAFF WHERE USERID = ?", s.Main.UserId).Fields(0).Value))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM agPDAUSERSETTINGS WHERE iUSERID = ?", s.Main.UserId))
+    End Sub
+
+    ' PDA User Setup: of three screens given to a PDA user, the middle one removed, the last moved
+    ' up changes place with the first (the orders left with a gap).
+    <Fact>
+    Public Sub PdaUserSetupMovesAScreenUpPastARemovedOne()
+        ' (the PDA screens come with the product: no screen of the program adds them)
+        For Each screen In {({"990101", "Goods In"}), ({"990102", "Picking"}), ({"990103", "Stock Check"})}
+            s.Sql("INSERT INTO agPDASCREENS (SYSPDASCREENS, sSCREEN, bSHOWPRODTYPES) VALUES (?, ?, 'False')", screen(0), screen(1))
+        Next
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        Dim admin = Function() Enumerable.Range(0, f.gvUser.RowCount).Single(Function(i) CStr(f.gvUser.GetRowCellValue(i, "User")) = "ADMIN")
+        f.gvUser.FocusedRowHandle = admin()
+        Dim wasPda = CBool(f.gvUser.GetRowCellValue(admin(), "PDA"))
+        If Not wasPda Then s.Boxes.Run(Sub() Session.Click(f.btnSetAsPDAUser))
+        m = s.SysMenu()
+        f = s.Screen(Of frmPDASetup)(m, m.bbiPDASetup)
+        f.gvUser.FocusedRowHandle = admin()
+        Dim pick = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, name As String) view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Screen Name")) = name)
+        Dim n = s.Boxes.Said.Count
+        For Each name In {"Goods In", "Picking", "Stock Check"}
+            pick(f.gvPDAScreens, name)
+            s.Boxes.Run(Sub() Session.Click(f.btnAddScreen))
+        Next
+        pick(f.gvUserPDAScreens, "Picking")
+        s.Boxes.Run(Sub() Session.Click(f.btnRemoveScreen))
+        pick(f.gvUserPDAScreens, "Stock Check")
+        s.Boxes.Run(Sub() Session.Click(f.btnUp))
+        Assert.Equal({"Are you sure you want to remove the PDA screen from the user?"}, s.Boxes.Said.Skip(n))
+        Assert.Equal({"Stock Check", "Goods In"}, Enumerable.Range(0, f.gvUserPDAScreens.RowCount).Select(Function(i) CStr(f.gvUserPDAScreens.GetRowCellValue(i, "Screen Name"))))
+        Assert.Equal(2, Count("SELECT COUNT(DISTINCT iORDER) FROM agPDASCREENSUSER WHERE iUSERID = ?", s.Main.UserId))
+        ' (the user left as the other jobs find it)
+        If Not wasPda Then s.Boxes.Run(Sub() Session.Click(f.btnSetAsPDAUser))
     End Sub
 
     ' Bellerophon LIVE User Setup (which this edition hides) makes the user a LIVE user, with
@@ -499,6 +566,42 @@ Public Class SystemOptionsJobs
         Assert.Equal("30 days", CStr(s.Sql("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C30").Fields(0).Value))
     End Sub
 
+    ' Lookup Maintenance amends a saved credit code's terms to text that is also a code (COD, cash on
+    ' delivery, given terms "COD"), and Delete Row takes a saved code off the list.
+    <Fact>
+    Public Sub LookupMaintenanceAmendsTermsAndDeletesACreditCode()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Credit Codes")
+        For Each code In {({"COD", "Cash on delivery"}), ({"C60", "60 days"})}
+            s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", code(0))
+            f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cTERMS", code(1))
+        Next
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Session.Click(f.btnSaveNew)))
+        Dim codes = Function() Enumerable.Range(0, f.GridViewTableDetails.RowCount).Select(Function(i) CStr(f.GridViewTableDetails.GetRowCellValue(i, "cCODE"))).ToList()
+        f.GridViewTableDetails.FocusedRowHandle = codes().IndexOf("COD")
+        Assert.Empty(s.Saying(Sub() f.GridViewTableDetails.SetRowCellValue(codes().IndexOf("COD"), "cTERMS", "COD")))
+        Assert.Equal("COD", s.Scalar("SELECT cTERMS FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "COD"))
+        f.GridViewTableDetails.FocusedRowHandle = codes().IndexOf("C60")
+        Assert.Equal({"Warning! Deleting data from a Lookup Table may have an adverse affect on the system if data has been assigned to it. Are you sure?"}, s.Saying(Sub() Session.Click(f.btnDelRow)))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM s3CUSTOMERCREDIT WHERE cCODE = ?", "C60"))
+        Assert.DoesNotContain("C60", codes())
+        Assert.Contains("COD", codes())
+    End Sub
+
+    ' Lookup Maintenance saves a new country code whose home-code tick is left as it is.
+    <Fact>
+    Public Sub LookupMaintenanceSavesACountryCodeLeftUnticked()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmLUMaint)(m, m.bbiLUMaint)
+        f.GridViewTables.FocusedRowHandle = Enumerable.Range(0, f.GridViewTables.RowCount).Single(Function(i) CStr(f.GridViewTables.GetRowCellValue(i, "Table")) = "Country Codes")
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+        f.GridViewTableDetails.SetRowCellValue(f.GridViewTableDetails.RowCount - 1, "cCODE", "FR")
+        Assert.Equal({"Save the New Table Information?"}, s.Saying(Sub() Session.Click(f.btnSaveNew)))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM s3COUNTRYCODES WHERE cCODE = ?", "FR"))
+    End Sub
+
     ' Help Me's HelpDesk request, for a department whose request asks for a room, a printer and the
     ' software (a text, a list and a multiple choice, set up on Help Desk's Maintenance page): the
     ' job is logged with what was entered, and the user is told its number.
@@ -744,6 +847,20 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal("The task 'SEND BROCHURE' has been added into the database.", f.lblMessage.Text)
         Dim rs = s.Sql("SELECT t.sDesc, t.remindHours, r.sJobRole FROM agTASKADMIN t JOIN agJOBROLES r ON r.sysJobRoles = t.iRoleID WHERE t.sTaskName = ?", "Send brochure")
         Assert.Equal({"Post the brochure", "24", "Sales Lead"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' Task Admin's Move Up and Move Down, with no task picked in the list of tasks, leave the list
+    ' as it is.
+    <Fact>
+    Public Sub TaskAdminMovesNoTaskWhenNoneIsPicked()
+        Dim f = AddTask("Ring back")
+        Dim listed = Function() Enumerable.Range(0, f.lbTasks.ItemCount).Select(Function(i) CStr(f.lbTasks.GetItemValue(i))).ToList()
+        Dim before = listed()
+        Assert.Contains("Ring back", before)
+        f.lbTasks.SelectedIndex = -1
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton11))
+        s.Boxes.Run(Sub() Session.Click(f.SimpleButton10))
+        Assert.Equal(before, listed())
     End Sub
 
     ' Task Flow Chart draws a box for each customer task (one added on Task Admin).
