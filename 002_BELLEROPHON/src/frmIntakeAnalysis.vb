@@ -392,7 +392,6 @@ Public Class frmIntakeAnalysis
 
             Dim i As Integer
             Dim thisWeek As Short = Val(cbWeek.Text)
-            Dim j As Integer = 0
             Dim d1 As Date
             Dim d2 As Date
             Dim bFriSta As Boolean = False
@@ -429,11 +428,8 @@ Public Class frmIntakeAnalysis
                     If d1.DayOfWeek <> DayOfWeek.Monday Then
                         bFriFound = True
 
-                        d2 = CDate(Format(Now, "dd/MM/yyyy"))
-                        j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
-                        ' Net effect: d2 ends on the Monday before d1 whatever today's date is.
-                        ' Example: if 1 January is a
-                        ' Tuesday, d1 stays on that Tuesday and d2 becomes Monday 31 December.
+                        ' d2 is the Monday before d1. Example: if 1 January is a Tuesday, d1 stays on
+                        ' that Tuesday and d2 becomes Monday 31 December.
                         d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
                     Else
                         d2 = d1
@@ -499,8 +495,6 @@ Public Class frmIntakeAnalysis
                     If d1.DayOfWeek <> DayOfWeek.Monday Then
                         bFriFound = True
 
-                        d2 = CDate(Format(Now, "dd/MM/yyyy"))
-                        j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
                         d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
                     Else
                         d2 = d1
@@ -563,7 +557,6 @@ Public Class frmIntakeAnalysis
 
         Dim i As Integer
         Dim thisWeek As Short = Val(cbWeek.Text)
-        Dim j As Integer = 0
         Dim d1 As Date
         Dim d2 As Date
         Dim bFriSta As Boolean = False
@@ -599,8 +592,6 @@ Public Class frmIntakeAnalysis
             If d1.DayOfWeek <> DayOfWeek.Monday Then
                 bFriFound = True
 
-                d2 = CDate(Format(Now, "dd/MM/yyyy"))
-                j = DateDiff(DateInterval.Day, d1, d2, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + 1
                 d2 = d1.AddDays(1 - Weekday(d1, FirstDayOfWeek.Monday))
             Else
                 d2 = d1

@@ -90,7 +90,7 @@ Partial Public Class frmMachineProcessList
         btnExplodeOrders.Enabled = False
         Dim BOMselstr As String = ""
         Dim myQ As New OleDb.OleDbCommand
-        Dim doneOrders As New System.Collections.Generic.List(Of String)
+        Dim doneOrders As New System.Collections.Generic.HashSet(Of String)
         pb1.EditValue = 0
         ' The progress maximum is the number of selected rows, and the bar advances once for each
         ' selected row exploded.
@@ -106,10 +106,7 @@ Partial Public Class frmMachineProcessList
         For i As Long = 0 To GVorders.RowCount - 1
             If GVorders.IsRowSelected(i) Then
                 ExplodeOrder(i)
-                If Not doneOrders.Contains(GVorders.GetRowCellValue(i, "Order No").ToString) Then
-                    doneOrders.Add(GVorders.GetRowCellValue(i, "Order No").ToString)
-                    CheckMultiOrder(GVorders.GetRowCellValue(i, "Order No").ToString)
-                End If
+                If doneOrders.Add(GVorders.GetRowCellValue(i, "Order No").ToString) Then CheckMultiOrder(GVorders.GetRowCellValue(i, "Order No").ToString)
                 Try
                     pb1.EditValue += 1
                 Catch ex As Exception

@@ -9,7 +9,7 @@ Partial Public Class frmManuCutList
         btExplodeOrders.Enabled = False
 
         Dim command As New OleDb.OleDbCommand
-        Dim doneOrders As New System.Collections.Generic.List(Of String)
+        Dim doneOrders As New System.Collections.Generic.HashSet(Of String)
         pb1.Value = 0
         pb1.Maximum = lvOrders.SelectedRows.Count
 
@@ -18,10 +18,7 @@ Partial Public Class frmManuCutList
         For Each item As DataGridViewRow In lvOrders.SelectedRows
             If (item.Selected = True) Then
                 ExplodeOrder(item)
-                If Not doneOrders.Contains(item.Cells(2).Value.ToString) Then
-                    doneOrders.Add(item.Cells(2).Value.ToString)
-                    CheckMultiOrder(item.Cells(2).Value)
-                End If
+                If doneOrders.Add(item.Cells(2).Value.ToString) Then CheckMultiOrder(item.Cells(2).Value)
             End If
             Try
                 pb1.Value = pb1.Value + 1

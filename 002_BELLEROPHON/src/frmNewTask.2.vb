@@ -241,11 +241,7 @@ Partial Public Class frmNewTask
         myRS = New Recordset
         myComp = value
         ' An empty value is matched exactly, so a row is returned only when its column is empty.
-        If value.Length = 0 Then
-            mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
-        Else
-            mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
-        End If
+        mySQL = "Select " & idField & " from " & table & " where " & column & " = '" & Replace(myComp, "'", "''") & "'"
         myRS.ActiveConnection = myDad.myConnection
         myRS.Open(mySQL)
         If Not myRS.EOF Then
