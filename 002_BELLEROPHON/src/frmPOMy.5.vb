@@ -28,6 +28,7 @@ Partial Public Class frmPOMy
         If rsSO.Fields("ONSTOP").Value = "Y" Then
             bOnStop = True
         End If
+        rsSO.Close()
 
         If bOnStop Then
             s3GBCode.cMsgBoxOK("OK", "Your account is On Stop. Please contact your Line Manager for further details", "Error", False, False)
@@ -227,6 +228,8 @@ Partial Public Class frmPOMy
                             Else
                                 NewAll = OldAll
                             End If
+                        Else
+                            NewAll = OldAll
                         End If
                     Else
                         If Not s3GBCode.IsStockItem(StockRec.Fields("sSTOCKID").Value.ToString, StockRec.Fields("sRANGEID").Value.ToString, myDad) Then
@@ -403,7 +406,7 @@ Partial Public Class frmPOMy
             Dim myDialog As New PrintDialog
             If myDialog.ShowDialog <> DialogResult.Cancel Then
                 Cursor.Current = Cursors.WaitCursor
-                ' Re-enabled only when CreateCrystalBatch finishes without an error.
+                ' Re-enabled when CreateCrystalBatch finishes or reports an error.
                 btnBatch.Enabled = False
                 CreateCrystalBatch("PRINT")
             End If
@@ -413,6 +416,7 @@ Partial Public Class frmPOMy
     End Sub
 
     Private Sub CreateCrystalBatch(ByVal myOption As String)
+        Dim myRows As New ADODB.Recordset
         Try
             bCreateErr = False
             Dim mycrReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = s3GBCode.GetReport("PO", myDad)
@@ -420,9 +424,8 @@ Partial Public Class frmPOMy
             mycrReportViewer.ReportSource = mycrReportDocument
             mycrReportViewer.Zoom(1)
             Dim cmdSQL As String = ""
-            Dim myRows As New ADODB.Recordset
             Dim Cntr As Integer = 1
-            cmdSQL = "SELECT pPONO, pDATE FROM s3POMAIN WHERE (pDATE >= '02/21/2007') AND (pDATE <= '02/22/2007') AND (ISNULL(pORDERED, 'N') = 'Y') ORDER BY pPONO"
+            cmdSQL = "SELECT pPONO, pDATE FROM s3POMAIN WHERE (pDATE >= '" & Format(dtpFrom.Value, "MM/dd/yyyy") & "') AND (pDATE <= '" & Format(dtpTo.Value, "MM/dd/yyyy") & "') AND (ISNULL(pORDERED, 'N') = 'Y') ORDER BY pPONO"
             myRows.Open(cmdSQL, myDad.myConnection, 1, -1)
             If myRows.RecordCount > 0 Then
                 ListBox1.Items.Add(myRows.RecordCount.ToString & " to be Printed.")
@@ -455,6 +458,8 @@ Partial Public Class frmPOMy
             ListBox1.SetSelected(ListBox1.Items.Count - 1, True)
         Catch RprtErr As Exception
             bCreateErr = True
+            If myRows.State = ObjectStateEnum.adStateOpen Then myRows.Close()
+            btnBatch.Enabled = True
             s3GBCode.cMsgBoxOK("Ok", "Error Creating P.O.", "Error", False, False)
         End Try
     End Sub
@@ -490,6 +495,7 @@ Partial Public Class frmPOMy
             GetOrdNo = RsOrd.Fields("pSUPPREF").Value
             GetOrdNo = Mid(GetOrdNo, 3, Len(GetOrdNo))
         End If
+        RsOrd.Close()
     End Function
 
 End Class
