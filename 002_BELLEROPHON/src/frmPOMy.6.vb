@@ -73,10 +73,13 @@ Partial Public Class frmPOMy
             myRs.Open(myCmd, , CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
-                ' This is a merge walk. The PO cursor moves on only when a code matches, so both
-                ' queries must keep ORDER BY CODE or matches will be skipped.
+                ' This is a merge walk. The PO cursor moves on when a code matches or sorts before
+                ' the sales order code, so both queries must keep ORDER BY CODE or matches will be skipped.
                 For i = 0 To sToFind - 1
                     Try
+                        Do While Not myRs.EOF AndAlso StrComp(CStr(myRs.Fields("CODE").Value), lvDoorCheck.Items(i).SubItems(1).Text, CompareMethod.Text) < 0
+                            myRs.MoveNext()
+                        Loop
                         ' Once the PO rows run out, reading Fields at EOF throws, and the Catch
                         ' marks every remaining sales order row as Missing.
                         If lvDoorCheck.Items(i).SubItems(1).Text = myRs.Fields("CODE").Value Then
@@ -118,6 +121,7 @@ Partial Public Class frmPOMy
             lblPO.Text = "PO " & myPO
         Catch ex As Exception
             lblSO.Text = "Could not Find SO"
+            If myRs.State = ObjectStateEnum.adStateOpen Then myRs.Close()
         End Try
         ' The panel can only be moved into the dialog once. Later calls reuse the same dialog and
         ' only refill the list.
