@@ -134,6 +134,8 @@ Partial Public Class frmPONew
                 bOneCredAlert = False
             End If
         Catch ex
+            myOnStop = True
+            If myRs IsNot Nothing AndAlso myRs.State = ADODB.ObjectStateEnum.adStateOpen Then myRs.Close()
             s3GBCode.cMsgBoxOK("Ok", "Error Retrieving Buyer Details.", "Error")
             Exit Sub
         End Try
@@ -202,9 +204,8 @@ Partial Public Class frmPONew
         If myValidSuppName And myValidCustName Then
             If Not myErr Then
                 If chkReqDelDate.Checked Then
-                    ' Compares against Now including the time, so a date earlier today counts as
-                    ' the past.
-                    If dtpReqDelDate.Value < Now Then
+                    ' Compares dates only, so today is accepted.
+                    If dtpReqDelDate.Value.Date < Now.Date Then
                         myErr = True
                         s3GBCode.cMsgBoxOK("Ok", "You cannot Request a Delivery Date in the Past. Please check and Amend.", "Date Error")
                     End If
@@ -224,8 +225,10 @@ Partial Public Class frmPONew
                             ' then restored, so the screen still shows the source order's period.
                             myOldPeriodNo = lblPeriodNo.Text
                             lblPeriodNo.Text = myCurrentPeriod
-                            Call SavePO(myNewPONo)
+                            Dim mySaved As Long = SavePO(myNewPONo)
                             lblPeriodNo.Text = myOldPeriodNo
+                            ' SavePO gives 0 when the copy was not stored whole; it has said so.
+                            If mySaved = 0 Then Exit Sub
                             myCommand = New OleDb.OleDbCommand()
                             With myDad
                                 'MAKE SURE WE DONT AFFECT HISTORY
@@ -324,6 +327,7 @@ Partial Public Class frmPONew
                     myGoAhead = True
                     myTooMany = True
                     s3GBCode.cMsgBoxOK("Ok", Format(myRs.Fields("RECCOUNT").Value, "##,##").ToString & " codes have been found and will take to long to display. Please try and narrow the search.", "To many Codes")
+                    myRs.Close()
                 Else
                     Try
                         myRs.Close()
