@@ -71,6 +71,7 @@ Partial Public Class frmPONew
         Dim mySEED As String 'SEED FOR STOCK TO ALLOW
         strSQL = "SELECT * FROM s3COLOURS WHERE cNAME='NOT REQUIRED'"
         nRECORDSET.Open(strSQL, myDad.myConnection, 1, -1)
+        Try
         nRECORDSET.MoveFirst()
         Do Until nRECORDSET.EOF
             mySEED = s3GBCode.GetNewSeed(myDad).ToString
@@ -82,6 +83,9 @@ Partial Public Class frmPONew
             AddLevels(MainCode, CLng(mySEED))
             nRECORDSET.MoveNext()
         Loop
+        Finally
+            nRECORDSET.Close()
+        End Try
         Return 1
     End Function
     Private Sub AddLevels(ByVal MainCode As Long, ByVal ColId As Long)
@@ -151,6 +155,8 @@ Partial Public Class frmPONew
             sDate = Format(Now(), "MM/dd/yyyy")
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            nRECORDSET.Close()
         End Try
         Return 1
     End Function
