@@ -132,6 +132,8 @@ Partial Public Class frmPONew
             myUserRST.Close()
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Supplier Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub PopCustName(ByVal myCboxName As ComboBox)
@@ -180,7 +182,7 @@ Partial Public Class frmPONew
                     ' none matches, row 0 is used.
                     If myUserRST.Fields("CUSTNO").Value = myDortatro Then
                         myHQSEEKER = i
-                        lblDELADDID.Text = arrCUSTNAME(i).DELADDID.ToString
+                        lblDELADDID.Text = myUserRST.Fields("DELADDID").Value.ToString
 
                     End If
                     arrCUSTNAME(i).ADDRESS1 = myUserRST.Fields("ADD1").Value
@@ -208,6 +210,8 @@ Partial Public Class frmPONew
 
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Customer Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub PopEmpName(ByVal myCboxName As ComboBox)
@@ -247,6 +251,8 @@ Partial Public Class frmPONew
 
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Employee Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub UserCreditLimit()
