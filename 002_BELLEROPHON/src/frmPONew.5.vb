@@ -397,9 +397,13 @@ Partial Public Class frmPONew
             myNewItem.SubItems.Add(txtCustName.Text)
             myNewItem.SubItems.Add(txtCustRef.Text)
             myNewItem.SubItems.Add(txtJobNo.Text)
-            ' An employee must be selected. With none, SelectedIndex is -1 and this indexing
-            ' throws outside any Try.
-            myNewItem.SubItems.Add(arrEMPNAME(cboxEmpName.SelectedIndex).SYSID)
+            ' An external line may have no employee selected (SelectedIndex -1); it then stores 0,
+            ' which matches no staff member.
+            If cboxEmpName.SelectedIndex >= 0 Then
+                myNewItem.SubItems.Add(arrEMPNAME(cboxEmpName.SelectedIndex).SYSID)
+            Else
+                myNewItem.SubItems.Add("0")
+            End If
             ' The user id, time and date are written twice, as two consecutive groups at fixed
             ' positions.
             myNewItem.SubItems.Add(Str(myDad.UserId))

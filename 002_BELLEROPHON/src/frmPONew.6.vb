@@ -110,10 +110,9 @@ Partial Public Class frmPONew
         End If
 
         ' Text typed into the combo without choosing from the list leaves SelectedIndex at -1.
-        ' This catches a name that only looks filled in, and it applies to every item, internal or
-        ' external.
+        ' This catches a name that only looks filled in, and it applies to internal items only.
         If Not myResult Then                            ' CHECK VALIDITY OF EMP NAME IF IT IS EMPLOYEE
-            If cboxEmpName.SelectedIndex < 0 Then
+            If txtIntorExt.Text = "I" And cboxEmpName.SelectedIndex < 0 Then
                 s3GBCode.cMsgBoxOK("Ok", "The Employee Name Index is not valid. Please re-select.", "Employee Name Error", False, False)
                 cboxEmpName.Focus()
                 myResult = True
@@ -135,6 +134,7 @@ Partial Public Class frmPONew
         If myRecordSet.RecordCount > 0 Then
             myResult = myRecordSet.Fields.Item("ID").Value
         End If
+        myRecordSet.Close()
 
         Return myResult
     End Function
@@ -359,7 +359,9 @@ Partial Public Class frmPONew
     Private Sub cboxEmpName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboxEmpName.SelectedIndexChanged
         ' arrEMPNAME has to be in the same order as the combo's items, since the selected position
         ' indexes it directly.
-        lblDept.Text = arrEMPNAME(cboxEmpName.SelectedIndex).DEPT
+        If cboxEmpName.SelectedIndex >= 0 Then
+            lblDept.Text = arrEMPNAME(cboxEmpName.SelectedIndex).DEPT
+        End If
     End Sub
 
 
@@ -453,9 +455,8 @@ Partial Public Class frmPONew
             ' 2. Check for Other Etimology Errors
             If Not myErrors Then
                 If chkReqDelDate.Checked() Then
-                    ' Compares date and time, so choosing today with a time earlier than now
-                    ' counts as the past.
-                    If dtpReqDelDate.Value < Now Then
+                    ' Compares dates only, so today is accepted.
+                    If dtpReqDelDate.Value.Date < Now.Date Then
                         myErrors = True
                         s3GBCode.cMsgBoxOK("Ok", "You cannot Request a Delivery Date in the Past. Please check and Amend.", "Date Error", False, False)
                     End If
@@ -477,11 +478,12 @@ Partial Public Class frmPONew
                         s3GBCode.cMsgBoxOK("Ok", "Your User Status is now 'ON STOP - Over Spending Limit'. P.O. cannot be Saved.", "User Status Changed", False, False)
                     Else
                         ' The new P.O. number comes back through the ByRef argument; the
-                        ' function's return value is not used here.
-                        SavePO(myResult)
-                        SendPOAlert(myDad.UserId, "has added a New P.O.(" & myResult.ToString & ") and it is waiting for you to Authorise.")
-                        s3GBCode.cMsgBoxOK("Ok", "P.O. No " & myResult.ToString & " Saved and waiting for Authorisation.", "Save Confirmed", False, False)
-                        ResetPO()
+                        ' function's return value is 0 when the save did not complete.
+                        If SavePO(myResult) <> 0 Then
+                            SendPOAlert(myDad.UserId, "has added a New P.O.(" & myResult.ToString & ") and it is waiting for you to Authorise.")
+                            s3GBCode.cMsgBoxOK("Ok", "P.O. No " & myResult.ToString & " Saved and waiting for Authorisation.", "Save Confirmed", False, False)
+                            ResetPO()
+                        End If
                     End If
                 End If
             End If
@@ -496,10 +498,11 @@ Partial Public Class frmPONew
     ''' </summary>
     Private Sub SendPOAlert(ByVal myUserID As Long, ByVal myText As String)
 
+        Dim myRecordSet As ADODB.Recordset = New ADODB.Recordset
+
         Try
 
             Dim mySQL As String = ""
-            Dim myRecordSet As ADODB.Recordset = New ADODB.Recordset
             Dim myMESSAGE As String
             Dim myAuthUserID As Long
 
@@ -531,6 +534,7 @@ Partial Public Class frmPONew
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error sending the System Alert Message.", "Error", False, False)
+            If (myRecordSet.State And ObjectStateEnum.adStateOpen) <> 0 Then myRecordSet.Close()
 
         End Try
 
@@ -623,6 +627,7 @@ Partial Public Class frmPONew
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Main Details.", "Error", False, False)
+            Exit Function
         End Try
 
         ' Find the home currency exchange rate

@@ -183,8 +183,13 @@ Partial Public Class frmPONew
             lviewItems.Items(myListViewPos).SubItems(15).Text = txtCustRef.Text
             lviewItems.Items(myListViewPos).SubItems(16).Text = txtJobNo.Text
             ' The employee SYSID is found by the combo's selected index, so the order of
-            ' cboxEmpName's items and arrEMPNAME must match.
-            lviewItems.Items(myListViewPos).SubItems(17).Text = arrEMPNAME(cboxEmpName.SelectedIndex).SYSID
+            ' cboxEmpName's items and arrEMPNAME must match. An external line with no employee
+            ' selected stores 0, as btnAddItem does.
+            If cboxEmpName.SelectedIndex >= 0 Then
+                lviewItems.Items(myListViewPos).SubItems(17).Text = arrEMPNAME(cboxEmpName.SelectedIndex).SYSID
+            Else
+                lviewItems.Items(myListViewPos).SubItems(17).Text = "0"
+            End If
             ' Stamps the line with the current user, time and date each time it is changed.
             lviewItems.Items(myListViewPos).SubItems(21).Text = Str(myDad.UserId)
             lviewItems.Items(myListViewPos).SubItems(22).Text = Format(Now, "HH:mm")  'Time
