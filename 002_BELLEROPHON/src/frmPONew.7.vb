@@ -65,7 +65,11 @@ Partial Public Class frmPONew
             txtIntorExt.Text = lviewItems.SelectedItems(0).SubItems(5).Text
             ' Unit value is the line's ex-VAT value divided by packs and by pack size, which
             ' reverses the multiplication done when the line is updated.
-            txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text) / CDec(lviewItems.SelectedItems(0).SubItems(32).Text)
+            If Val(lviewItems.SelectedItems(0).SubItems(32).Text) = 0 Then
+                txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text)
+            Else
+                txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text) / CDec(lviewItems.SelectedItems(0).SubItems(32).Text)
+            End If
             txtVatable.Text = lviewItems.SelectedItems(0).SubItems(7).Text
             txtOurCode.Text = lviewItems.SelectedItems(0).SubItems(10).Text
             cboxEmpName.Text = lviewItems.SelectedItems(0).SubItems(11).Text
