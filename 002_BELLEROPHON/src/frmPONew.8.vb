@@ -7,10 +7,10 @@ Partial Public Class frmPONew
     Inherits System.Windows.Forms.Form
 
     Private Sub btnAmend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAmend.Click
+        Dim FoundItems As New ADODB.Recordset
+        Dim RS As New ADODB.Recordset
+        Dim RS2 As New ADODB.Recordset
         Try
-            Dim FoundItems As New ADODB.Recordset
-            Dim RS As New ADODB.Recordset
-            Dim RS2 As New ADODB.Recordset
             Dim myNotFound As Boolean
             Dim myPODoesNotExist As Boolean
             Dim myPOIsNotAuth As Boolean
@@ -263,13 +263,13 @@ Partial Public Class frmPONew
 
                     RS2.Close()
 
-                End If
+                    ' These three steps run only when the user confirmed above. The form
+                    ' therefore stays in its current mode when the user answers No.
+                    Call btnClearItem.PerformClick()
+                    myCurrentMode = "AMEND"
+                    Call GetBuyersDetails()
 
-                ' These three steps run whether or not the user confirmed at 76. The form
-                ' therefore enters AMEND mode even when the user answers No.
-                Call btnClearItem.PerformClick()
-                myCurrentMode = "AMEND"
-                Call GetBuyersDetails()
+                End If
 
             End If
 
@@ -284,6 +284,9 @@ Partial Public Class frmPONew
             ' Any failure in this method shows this same message, including a database error or a
             ' failed field conversion.
             s3GBCode.cMsgBoxOK("Ok", "Error Finding P.O. Number.", "Error", False, False)
+            If (FoundItems.State And ObjectStateEnum.adStateOpen) <> 0 Then FoundItems.Close()
+            If (RS.State And ObjectStateEnum.adStateOpen) <> 0 Then RS.Close()
+            If (RS2.State And ObjectStateEnum.adStateOpen) <> 0 Then RS2.Close()
         End Try
     End Sub
 
