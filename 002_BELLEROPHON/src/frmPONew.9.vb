@@ -82,7 +82,7 @@ Partial Public Class frmPONew
             'Supplier has been checked - now check for Req Del Date
             If myIsDateInvalid = False Then
                 If chkReqDelDate.Checked = True Then
-                    If dtpReqDelDate.Value < Now Then
+                    If dtpReqDelDate.Value.Date < Now.Date Then
                         myIsDateInvalid = True
                         cMsgBoxOK("Ok", "You cannot Request a Delivery Date in the Past. Please check and Amend.", "Date Error")
                     End If
@@ -197,6 +197,7 @@ Partial Public Class frmPONew
 
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error Updating P.O. Main Details.", "Error")
+                        Exit Sub
                     End Try
 
                     'Now update IT ALL again - Bit easier than deciding what changed and what hasn't
@@ -324,12 +325,14 @@ Partial Public Class frmPONew
                 StockLevels.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 If StockLevels.RecordCount > 0 Then
                     'Stock Range exists - So update the order qty and place 
-                    myLSQL = "UPDATE s3STOCKRANGELEVELS SET sALLOCATED=sALLOCATED- " & tmpADORcd.Fields("pQTY").Value.ToString & _
-                    " WHERE sSTOCKID=" & StockLevels.Fields("sSTOCKID").Value.ToString & _
-                    " AND sRANGEID=" & StockLevels.Fields("sRANGEID").Value.ToString
-                    myCmd.CommandText = myLSQL
-                    myCmd.Connection = myDadPOrders.myOleConnection
-                    myCmd.ExecuteScalar()
+                    If FixNullBool(tmpADORcd.Fields("pCOLLATED").Value) Then
+                        myLSQL = "UPDATE s3STOCKRANGELEVELS SET sALLOCATED=sALLOCATED- " & tmpADORcd.Fields("pQTY").Value.ToString & _
+                        " WHERE sSTOCKID=" & StockLevels.Fields("sSTOCKID").Value.ToString & _
+                        " AND sRANGEID=" & StockLevels.Fields("sRANGEID").Value.ToString
+                        myCmd.CommandText = myLSQL
+                        myCmd.Connection = myDadPOrders.myOleConnection
+                        myCmd.ExecuteScalar()
+                    End If
                     'Update On Order Records for Allocated
                     myLSQL = "UPDATE s3STOCKRANGELEVELS SET sONORDER=sONORDER- " & tmpADORcd.Fields("pQTY").Value.ToString & _
                     " WHERE sSTOCKID=" & StockLevels.Fields("sSTOCKID").Value.ToString & _
