@@ -59,6 +59,7 @@ Public Class frmPromoCodes
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
     End Sub
 
     Private Sub PopProdTypes(ByVal bSetVals As Boolean, Optional ByVal myID As String = "")
@@ -86,6 +87,7 @@ Public Class frmPromoCodes
                 myRS.MoveNext()
             Loop
         End If
+        myRS.Close()
 
     End Sub
 
@@ -300,7 +302,9 @@ Public Class frmPromoCodes
                 .AddWithValue("@bENABLED", Me.chkboxEnabled.Checked.ToString)
                 .AddWithValue("@SYSPROMOCODES", CLng(Me.lblID.Text))
             End With
-            Try : myCMD.ExecuteScalar() : Catch ex As Exception : bErr = True : s3GBCode.cMsgBoxOK("Ok", "There was an Error Updating the Promotional Code.", "Error", False, False) : End Try
+            Dim iRows As Integer = 0
+            Try : iRows = myCMD.ExecuteNonQuery() : Catch ex As Exception : bErr = True : s3GBCode.cMsgBoxOK("Ok", "There was an Error Updating the Promotional Code.", "Error", False, False) : End Try
+            If bErr = False AndAlso iRows = 0 Then bErr = True : s3GBCode.cMsgBoxOK("Ok", "There was an Error Updating the Promotional Code.", "Error", False, False)
 
             If bErr = False Then
                 mySQL = "DELETE FROM agPROMOPRODS WHERE SYSPROMOCODES=?"
@@ -373,8 +377,8 @@ Public Class frmPromoCodes
                 Dim myDT As New DataTable("PromoCodes") : myDA.Fill(myDT)
                 Me.GridProdCodes.DataSource = myDT
             End If
-            Me.deStart.DateTime = Format(myRS.Fields("dSTART").Value, "dd/MM/yyyy")
-            Me.deEnd.DateTime = Format(myRS.Fields("dEND").Value, "dd/MM/yyyy")
+            Me.deStart.DateTime = CDate(myRS.Fields("dSTART").Value).Date
+            Me.deEnd.DateTime = CDate(myRS.Fields("dEND").Value).Date
             Me.lblID.Text = Me.GridViewCodes.GetRowCellValue(mySelRow, "ID")
             Me.chkboxEnabled.Checked = myRS.Fields("bENABLED").Value
         End If
