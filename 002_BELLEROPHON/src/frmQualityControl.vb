@@ -256,6 +256,7 @@ Public Class frmQualityControl
             Else
                 Dim dt2 As New DataTable("Clear")
                 gcParts.DataSource = dt2
+                ReDim arrBatchNos(-1)
 
             End If
 
