@@ -48,9 +48,11 @@ Public Class frmRangeAlias
     Public mymum As frmBellerophon
     Public mydad As frmBellerophon
     Private bPopItems As Boolean = False
+    Private myAliasFont As Font = Nothing
 
     Private Sub frmRangeAlias_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
+            If myAliasFont IsNot Nothing Then myAliasFont.Dispose()
 
         Catch ex As Exception
 
@@ -448,10 +450,11 @@ Public Class frmRangeAlias
                 myDA.Fill(myDT)
                 gcAliases.DataSource = myDT
                 '/// add the fonts
-                Dim LocFont As Font = New Font( _
+                If myAliasFont Is Nothing Then myAliasFont = New Font( _
                             gcAliases.Font.Name, _
                             gcAliases.Font.Size, _
                             FontStyle.Bold)
+                Dim LocFont As Font = myAliasFont
                 gvAliases.Columns("Alias").AppearanceHeader.Font = LocFont
 
 
