@@ -126,7 +126,7 @@ Partial Public Class frmRanges
                 strSQL = strSQL & strMADEIN & strBOUGHTIN & strIgnoreCodes & strPublish & " ORDER BY s3STOCKDESCRIPTION.sOURCODE"
                 rsSQL.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 Dim strCOSTCODE As String = ""
-                If Me.cbAddtoCode.Checked = True Then strCOSTCODE = CheckString(Me.txtAddtoCode.Text)
+                If Me.cbAddtoCode.Checked = True Then strCOSTCODE = Me.txtAddtoCode.Text
                 If rsSQL.RecordCount > 0 Then
                     rsSQL.MoveFirst()
                     pb1.Value = 0
@@ -164,7 +164,7 @@ Partial Public Class frmRanges
                             'record will provide a unique ID to the Supps
                             Dim lngnewCODEID As Long = GetNewSeed(myDad)
                             lngProdLEvelID = lngnewCODEID.ToString
-                            strSQL = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & lngProdLEvelID.ToString & "," & curNewLevelCost.ToString & "," & rsSQL.Fields.Item("sSTOCKID").Value.ToString & "," & Me.lvRanges.SelectedItems(0).SubItems(2).Text & "," & rsSQL.Fields.Item("SRLEAD").Value.ToString & ")"
+                            strSQL = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & lngProdLEvelID.ToString & "," & curNewLevelCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & rsSQL.Fields.Item("sSTOCKID").Value.ToString & "," & Me.lvRanges.SelectedItems(0).SubItems(2).Text & "," & rsSQL.Fields.Item("SRLEAD").Value.ToString & ")"
                             myCommand.Connection = myDad.myOleConnection
                             myCommand.CommandText = strSQL
                             myCommand.ExecuteScalar()
@@ -257,7 +257,7 @@ Partial Public Class frmRanges
                                         End If
                                         Dim lngLEADS As Long = GetNewSeed(myDad)
                                         lngProdSuppID = lngLEADS.ToString
-                                        strSQL = "INSERT INTO s3STOCKSUPPLIERS (SYSID,sSUPPLIERID,sSUPPCODE,sSUPPDESC,sRETAILCOST,sCOMMCOST,sLEADTIME,sDATEOFCOST,sRANGECOSTID,sMINORDQTY,sPACKSIZE,sPACKTYPE,sREQQTY) VALUES (" & lngProdSuppID.ToString & "," & rsSQL4.Fields.Item("sSUPPLIERID").Value.ToString & ",'" & CheckString(strNewSuppCode) & "','" & CheckString(FixNull(rsSQL4.Fields.Item("sSUPPDESC").Value)) & "'," & rsSQL4.Fields.Item("sRETAILCOST").Value.ToString & "," & rsSQL4.Fields.Item("sCOMMCOST").Value.ToString & "," & CopyLeadTime.ToString & ",'" & Format(Now, "MM/dd/yyyy") & "'," & lngProdLEvelID.ToString & "," & FixNullInt(rsSQL4.Fields.Item("sMINORDQTY").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sPACKSIZE").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sPACKTYPE").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sREQQTY").Value).ToString & ")"
+                                        strSQL = "INSERT INTO s3STOCKSUPPLIERS (SYSID,sSUPPLIERID,sSUPPCODE,sSUPPDESC,sRETAILCOST,sCOMMCOST,sLEADTIME,sDATEOFCOST,sRANGECOSTID,sMINORDQTY,sPACKSIZE,sPACKTYPE,sREQQTY) VALUES (" & lngProdSuppID.ToString & "," & rsSQL4.Fields.Item("sSUPPLIERID").Value.ToString & ",'" & CheckString(strNewSuppCode) & "','" & CheckString(FixNull(rsSQL4.Fields.Item("sSUPPDESC").Value)) & "'," & Convert.ToString(rsSQL4.Fields.Item("sRETAILCOST").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(rsSQL4.Fields.Item("sCOMMCOST").Value, System.Globalization.CultureInfo.InvariantCulture) & "," & CopyLeadTime.ToString & ",'" & Format(Now, "MM/dd/yyyy") & "'," & lngProdLEvelID.ToString & "," & FixNullInt(rsSQL4.Fields.Item("sMINORDQTY").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sPACKSIZE").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sPACKTYPE").Value).ToString & "," & FixNullInt(rsSQL4.Fields.Item("sREQQTY").Value).ToString & ")"
                                         myCommand.Connection = myDad.myOleConnection
                                         myCommand.CommandText = strSQL
                                         myCommand.ExecuteScalar()
@@ -281,8 +281,8 @@ Partial Public Class frmRanges
                 Cursor.Current = Cursors.Default
                 Me.pb1.Value = 0
                 cMsgBoxOK("Ok", "The Range was added to Products based on the Ticked Range. Please note that you will have to change Supplier Prices and Codes that were copied.", "Complete", False, False)
-                Me.pSuppChanges.Left = Me.pMain.Width / 2 - Me.pSuppChanges.Width
-                Me.pSuppChanges.Top = Me.pMain.Height / 2 - Me.pSuppChanges.Height
+                Me.pSuppChanges.Left = Me.pMain.Width / 2 - Me.pSuppChanges.Width / 2
+                Me.pSuppChanges.Top = Me.pMain.Height / 2 - Me.pSuppChanges.Height / 2
                 Me.pSuppChanges.Visible = True
             End If
         End If
