@@ -43,13 +43,14 @@ Partial Public Class frmRanges
             Dim myMsg As Boolean = False
             myMsg = (s3GBCode.cMsgBox("Yes", "No", "Are you sure you want to Add the Image to the Range?", "Confirm Adding Image", False, False) = 1)
             If myMsg = True Then
+                Dim myRS As New ADODB.Recordset
+                Dim myRS2 As ADODB.Recordset = Nothing
+                Dim Str As ADODB.Stream = Nothing
                 Try
                     Dim myOleCmd As New OleDb.OleDbCommand
                     Dim myParent As frmBellerophon = Me.myDad
                     Dim mySQL As String = ""
                     Dim myTemp As String = ""
-                    Dim myRS As New ADODB.Recordset
-                    Dim myRS2 As ADODB.Recordset
                     Dim iSeed As Long = s3GBCode.GetNewSeed(Me.myDad)
                     Dim iNewSysID As Long = iSeed.ToString
                     mySQL = "SELECT * FROM s3RANGEIMAGES WHERE RANGEID=" & lvRanges.SelectedItems(0).SubItems(3).Text
@@ -60,7 +61,7 @@ Partial Public Class frmRanges
                         myOleCmd.Connection = myParent.myOleConnection
                         myOleCmd.ExecuteScalar()
                     End If
-                    Dim Str As ADODB.Stream
+                    myRS.Close()
                     myRS2 = New ADODB.Recordset
                     mySQL = "SELECT * FROM s3RANGEIMAGES WHERE RANGEID=" & lvRanges.SelectedItems(0).SubItems(3).Text
                     myRS2.Open(mySQL, myDad.myConnection, 1, 3)
@@ -71,10 +72,17 @@ Partial Public Class frmRanges
                     myRS2.Fields("IMAGE").Value = Str.Read
                     myRS2.Update()
                     myRS2.Close()
+                    Str.Close()
                     Str = Nothing
                     GetItemImage(lvRanges.SelectedItems(0).SubItems(3).Text)
                     s3GBCode.cMsgBoxOK("Ok", "The Image was Added to the Range.", "Success", False, False)
                 Catch exp As Exception
+                    If myRS.State <> ADODB.ObjectStateEnum.adStateClosed Then myRS.Close()
+                    If Not myRS2 Is Nothing AndAlso myRS2.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                        If myRS2.EditMode <> ADODB.EditModeEnum.adEditNone Then myRS2.CancelUpdate()
+                        myRS2.Close()
+                    End If
+                    If Not Str Is Nothing AndAlso Str.State <> ADODB.ObjectStateEnum.adStateClosed Then Str.Close()
                     s3GBCode.cMsgBoxOK("Ok", "There was an Error Adding the Image File.", "Error", False, False)
                 End Try
             End If
@@ -101,9 +109,11 @@ Partial Public Class frmRanges
                     End With
                     Str = Nothing
                     fs = New System.IO.FileStream(s3GBCode.cnstFILEPATH & "s3TmpImg.tmp", IO.FileMode.Open, IO.FileAccess.Read)
-                    iImage = System.Drawing.Image.FromStream(fs)
-                    pbStaffImage.Image = iImage
+                    Dim myBytes(CInt(fs.Length) - 1) As Byte
+                    fs.Read(myBytes, 0, myBytes.Length)
                     fs.Close()
+                    iImage = System.Drawing.Image.FromStream(New System.IO.MemoryStream(myBytes))
+                    pbStaffImage.Image = iImage
                     lNoImage.Visible = False
                     myRangeImage = True
                 Else
@@ -322,13 +332,13 @@ Partial Public Class frmRanges
                         myString = ""
                         myString = myString & ","
                         myString = myString & myRS.Fields("SUPPID").Value.ToString & ","
-                        myString = myString & s3GBCode.FixNull(myRS.Fields("SUPPLIER").Value).ToString & ","
-                        myString = myString & s3GBCode.FixNull(myRS.Fields("sOURCODE").Value).ToString & ","
-                        myString = myString & s3GBCode.FixNull(myRS.Fields("sSUPPCODE").Value).ToString & ","
+                        myString = myString & RemoveComma(s3GBCode.FixNull(myRS.Fields("SUPPLIER").Value)).ToString & ","
+                        myString = myString & RemoveComma(s3GBCode.FixNull(myRS.Fields("sOURCODE").Value)).ToString & ","
+                        myString = myString & RemoveComma(s3GBCode.FixNull(myRS.Fields("sSUPPCODE").Value)).ToString & ","
                         myString = myString & RemoveComma(s3GBCode.FixNull(myRS.Fields("sSUPPDESC").Value)).ToString & ","
                         myString = myString & myRS.Fields("sRETAILCOST").Value.ToString & ","
                         myString = myString & myRS.Fields("sCOMMCOST").Value.ToString & ","
-                        myString = myString & s3GBCode.FixNull(myRS.Fields("sSUPPCODE").Value).ToString & ","
+                        myString = myString & RemoveComma(s3GBCode.FixNull(myRS.Fields("sSUPPCODE").Value)).ToString & ","
                         myString = myString & Format(myRS.Fields("sLISTPRICE").Value, "0.00").ToString & ","
                         PrintLine(1, myString)
                         myRS.MoveNext()
@@ -340,6 +350,7 @@ Partial Public Class frmRanges
                     s3GBCode.cMsgBoxOK("Ok", "Supplier Information Saved as '" & mySFD.FileName & "'", "Success", False, False)
                 End If
             Catch exp As Exception
+                FileClose(1)
                 mySFD.Dispose()
                 Cursor.Current = Cursors.Default
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error on Export. Product " & s3GBCode.FixNull(myRS.Fields("sOURCODE").Value).ToString, "Error", False, False)
