@@ -131,8 +131,8 @@ Partial Public Class frmRanges
                 Cursor.Current = Cursors.Default
                 pb1.Value = 0
                 Call cMsgBoxOK("Ok", "The Range prices were updated based on the Ticked Range and product types.", "Complete", False, False)
-                pSuppChanges.Left = (pMain.Width / 2) - pSuppChanges.Width
-                pSuppChanges.Top = (pMain.Height / 2) - pSuppChanges.Height
+                pSuppChanges.Left = (pMain.Width / 2) - (pSuppChanges.Width / 2)
+                pSuppChanges.Top = (pMain.Height / 2) - (pSuppChanges.Height / 2)
                 pSuppChanges.Visible = True
             End If
         End If
