@@ -275,6 +275,9 @@ Partial Public Class frmRanges
             End Try
             'We're done
             Cursor.Current = Cursors.Default
+            If execerror Then
+                s3GBCode.cMsgBoxOK("Ok", "One or more of the ticked items could not be assigned.", "Error", False, False)
+            End If
         End If
     End Sub
 
@@ -366,12 +369,13 @@ Partial Public Class frmRanges
             Dim lRow As Integer = 0
             Dim myOleCmd As OleDb.OleDbCommand
             Dim mSQL As String = ""
+            Dim delError As Boolean = False
 
             myOleCmd = New OleDb.OleDbCommand
             myOleCmd.Connection = myDad.myOleConnection
             For lRow = 0 To gvCurrent.RowCount - 1
                 ' Each ticked row is deleted by its own key, so one tick removes exactly one
-                ' assignment. Failed deletes are ignored.
+                ' assignment. A failed delete does not stop the others.
                 If gvCurrent.GetRowCellValue(lRow, "Tick") = True Then
                     mSQL = "DELETE FROM agRANGECUSTTYPES WHERE SYSRANGECUSTTYPES=?"
                     myOleCmd.Parameters.Clear()
@@ -380,11 +384,15 @@ Partial Public Class frmRanges
                     Try
                         myOleCmd.ExecuteScalar()
                     Catch ex As Exception
+                        delError = True
                     End Try
                 End If
             Next
             ' The grid is reloaded once, after all the deletes.
             GetCustTypeBlockDetails()
+            If delError Then
+                s3GBCode.cMsgBoxOK("Ok", "One or more of the ticked ranges could not be removed.", "Error", False, False)
+            End If
         End If
     End Sub
 
@@ -422,10 +430,10 @@ Partial Public Class frmRanges
             For lReturnRow = 0 To rangeView.RowCount - 1
                 Dim rangerow As DataRow = rangeView.GetDataRow(lReturnRow)
                 'get value from currentview for columnname
-                Dim txtSearchvalue As String = gvCurrent.GetDataRow(gvCurrent.FocusedRowHandle).Item(scndText)
+                Dim txtSearchvalue As String = gvCurrent.GetDataRow(gvCurrent.FocusedRowHandle).Item(scndText).ToString
                 Dim rangeval As String = rangerow.Item(textString)
                 ' Only the first matching row is selected, then the search stops.
-                If rangerow.Item(textString) = gvCurrent.GetDataRow(gvCurrent.FocusedRowHandle).Item(scndText) Then
+                If rangerow.Item(textString) = txtSearchvalue Then
                     rangeView.SelectRow(lReturnRow)
                     Return
                 End If
