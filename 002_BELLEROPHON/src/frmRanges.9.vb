@@ -187,6 +187,7 @@ Partial Public Class frmRanges
 
         Dim ioloop2 As Integer = 0
         Dim ioloop1 As Integer = 0
+        Dim saveFailed As Boolean = False
         ' Only ranges with CHECK ticked are rewritten, and each gets the same set of ticked stock
         ' types and sub types. For example, 2 ranges, 3 stock types and 1 sub type ticked give 2
         ' deletes and 8 inserts. A ticked range with nothing ticked in the other two grids is left
@@ -205,6 +206,7 @@ Partial Public Class frmRanges
                 Try
                     cmdDeleteRange.ExecuteScalar()
                 Catch oldbex As Exception
+                    saveFailed = True
                 End Try
 
 
@@ -230,6 +232,7 @@ Partial Public Class frmRanges
                         Try
                             cmdAddRange.ExecuteScalar()
                         Catch oledbex As Exception
+                            saveFailed = True
 
                         End Try
                     End If
@@ -254,6 +257,7 @@ Partial Public Class frmRanges
                         Try
                             cmdAddletsubtypes.ExecuteScalar()
                         Catch oledbex As Exception
+                            saveFailed = True
 
                         End Try
                     End If
@@ -261,6 +265,9 @@ Partial Public Class frmRanges
 
             End If
         Next ioloop1
+        If saveFailed Then
+            s3GBCode.cMsgBoxOK("Ok", "Some range links could not be saved. Please check the ranges and save again.", "Error", False, False)
+        End If
 
     End Sub
 #End Region
@@ -327,11 +334,12 @@ Partial Public Class frmRanges
                 ' Parameters bind by position: the focused range SYSID first, then the row's type
                 ' id for the appended condition.
                 olesql1 = ("Select sTYPESYS from agstockrangeavailable where sRangeid = ?")
-                cmdFindrowid.Parameters.AddWithValue("?", GVRanges.GetRowCellValue(CInt(GVRanges.FocusedRowHandle), "SYSID").ToString)
+                cmdFindrowid.Parameters.AddWithValue("?", Convert.ToString(GVRanges.GetRowCellValue(CInt(GVRanges.FocusedRowHandle), "SYSID")))
                 olesql1 = olesql1 & " and stypesys = ?"
                 cmdFindrowid.Parameters.AddWithValue("?", GVStock.GetRowCellValue(CInt(ioloop1), "SYSID").ToString)
                 cmdFindrowid.Connection = myDad.myOleConnection
                 cmdFindrowid.CommandText = olesql1
+                StockCount = 0
                 Try
                     StockCount = cmdFindrowid.ExecuteScalar
 
@@ -346,11 +354,12 @@ Partial Public Class frmRanges
                 Dim cmdFindrowid As New OleDb.OleDbCommand
                 Dim olesql1 As String
                 olesql1 = ("Select stypesys from agstockrangeavailable where sRangeid = ?")
-                cmdFindrowid.Parameters.AddWithValue("?", GVRanges.GetRowCellValue(CInt(GVRanges.FocusedRowHandle), "SYSID").ToString)
+                cmdFindrowid.Parameters.AddWithValue("?", Convert.ToString(GVRanges.GetRowCellValue(CInt(GVRanges.FocusedRowHandle), "SYSID")))
                 olesql1 = olesql1 & " and sTYPESYS = ?"
                 cmdFindrowid.Parameters.AddWithValue("?", GVSub.GetRowCellValue(CInt(ioloop1), "SYSSTOCKSUBTYPES").ToString)
                 cmdFindrowid.Connection = myDad.myOleConnection
                 cmdFindrowid.CommandText = olesql1
+                StockCount = 0
                 Try
                     StockCount = cmdFindrowid.ExecuteScalar
                 Catch oledbex As Exception
