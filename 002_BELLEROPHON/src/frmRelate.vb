@@ -54,11 +54,10 @@ Public Class frmRelate
         Try
             myAdapter.Fill(myTable)
             dgvDiv.DataSource = myTable
-            ' The first column is hidden; any fill or column error is swallowed and leaves the
-            ' grid empty.
+            ' The first column is hidden; any fill or column error is shown to the user.
             dgvDiv.Columns(0).Visible = False
         Catch ex As Exception
-
+            cMsgBoxOK("Ok", "There was an Error Retrieving the Divisions.", "Error", False, False)
         End Try
 
     End Sub
