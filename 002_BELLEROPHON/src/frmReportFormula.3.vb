@@ -98,7 +98,7 @@ Partial Public Class frmReportFormula
                 txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 1)
                 myOperation.LBracket = False
             End If
-            If Not myOperation.Total.FrField Is Nothing Or Not myOperation.Total.FormulaName Is Nothing Then
+            If (Not myOperation.Total.FrField Is Nothing Or Not myOperation.Total.FormulaName Is Nothing) And bSuccess = False Then
                 bSuccess = True
                 If Not myOperation.Total.FrField Is Nothing Then
                     ' A total takes up two characters more than its field or formula name plus its
@@ -110,7 +110,7 @@ Partial Public Class frmReportFormula
                 End If
                 myOperation.Total = Nothing
             End If
-            If Not myOperation.Text Is Nothing Then
+            If Not myOperation.Text Is Nothing And bSuccess = False Then
                 bSuccess = True
                 txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.Text.Length)
                 myOperation.Text = Nothing
@@ -136,12 +136,19 @@ Partial Public Class frmReportFormula
 
 #Region " -Clear Buttons Click- "
     ''' <summary>
-    ''' Only the display and newFormula are reset here. myDocFormula is left unchanged.
+    ''' The display, newFormula and the operations of the formula being edited are reset here.
     ''' </summary>
     Private Sub bttnCalcClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bttnCalcClear.Click
         txtCalc.Text = ""
         newFormula.Operations.Clear()
         newFormula.sText = ""
+        If Not blnNewFormula Then
+            If radiogroupFormula.SelectedIndex = 0 Then
+                myDocFormula.Formula.Operations.Clear()
+            Else
+                myDocFormula.Statement.Conditions(FormulaDetailIndex).Operations.Clear()
+            End If
+        End If
     End Sub
 #End Region
 
