@@ -8,15 +8,25 @@ Partial Public Class frmReportFormula
 		' 3. The document formula will then be added to the array if not a new formula if new then it will already be there :)
 		' 4. And that's it Hopefully!
 
-		Dim blnValidFormula As Boolean = False
+		Dim blnValidFormula As Boolean = True
 		If blnIf = False Then
 			blnValidFormula = CheckFormula(newFormula)
 		Else
 			For i As Integer = 0 To newStatement.Conditions.Count - 1
 				Dim tempFormula As frmReports2.Formula = CType(newStatement.Conditions(i), frmReports2.Formula)
-				blnValidFormula = CheckFormula(tempFormula)
+				If CheckFormula(tempFormula) = False Then
+					blnValidFormula = False
+				End If
 				newStatement.Conditions(i) = tempFormula
 			Next
+		End If
+
+		If blnValidFormula = False Then
+			cMsgBoxOK("OK", "The formula is not valid.", "Error", False, False)
+			' The Save button gives the dialog OK by itself; None withholds it, so the caller does
+			' not take this formula.
+			Me.DialogResult = DialogResult.None
+			Exit Sub
 		End If
 
 		' Now Need to check for adding one to another formula
@@ -124,8 +134,10 @@ Partial Public Class frmReportFormula
 								j = j + 1
 							End If
 						Loop
+						newElse.ifFormula = thisStatement.sElse.iTempFormula
+					Else
+						newElse.ifFormula = thisStatement.sElse.ifFormula
 					End If
-					newElse.ifFormula = newElse.iTempFormula
 
 
 			End Select
@@ -230,7 +242,9 @@ Partial Public Class frmReportFormula
 			End Try
 		Else
 			Try
-				Dim testValue As Double = CDbl(CheckStatement(tempString))
+				If CheckStatement(tempString) = False Then
+					blnValidFormula = False
+				End If
 			Catch errVal As Exception
 				blnValidFormula = False
 			End Try
@@ -267,6 +281,14 @@ Partial Public Class frmReportFormula
 			End If
 			i = i + 1
 		Loop
+
+		If blnValid = True And sectionStatement <> "" Then
+			Try
+				SolveStringBrackets(sectionStatement)
+			Catch errVal As Exception
+				blnValid = False
+			End Try
+		End If
 
 		Return blnValid
 	End Function
