@@ -153,31 +153,44 @@ Partial Public Class frmReportFormula
     End Function
     Private Sub AddFormulaTxt()
         If Not bttnFormTxt.Text Is Nothing Then
-            If newFormula.Operations.Count = 0 Then
+            Dim myFormula As frmReports2.Formula
+            If Not blnNewFormula Then
+                If radiogroupFormula.SelectedIndex = 0 Then
+                    myFormula = myDocFormula.Formula
+                Else
+                    myFormula = myDocFormula.Statement.Conditions.Item(FormulaDetailIndex())
+                End If
+            Else
+                myFormula = newFormula
+            End If
+            If myFormula.Operations.Count = 0 Then
                 Dim myNewOp As New frmReports2.Operation
                 myNewOp.Text = bttnFormTxt.Text
-                newFormula.Operations.Add(myNewOp)
+                myFormula.Operations.Add(myNewOp)
                 CheckPoint()
                 txtCalc.Text &= bttnFormTxt.Text
                 bttnFormTxt.Text = Nothing
             Else
-                Dim myOp As frmReports2.Operation = newFormula.Operations(newFormula.Operations.Count - 1)
+                Dim myOp As frmReports2.Operation = myFormula.Operations(myFormula.Operations.Count - 1)
                 ' Text fills the last operation only when it is an operator with no operand of any
                 ' kind. After a bracket the text starts a new operation. Otherwise the text is
                 ' dropped.
                 If Not myOp.m Is Nothing And myOp.Field.ActName Is Nothing And myOp.opStaticValue.ID = 0 And myOp.myFormula.Formula.FormulaName Is Nothing And myOp.myFormula.Statement.StatementName Is Nothing And myOp.Number = Nothing And myOp.Total.iFieldID = 0 And myOp.Total.iFormulaID = 0 And myOp.Text Is Nothing Then
                     myOp.Text = bttnFormTxt.Text
-                    newFormula.Operations(newFormula.Operations.Count - 1) = myOp
+                    myFormula.Operations(myFormula.Operations.Count - 1) = myOp
                     CheckPoint()
                     txtCalc.Text &= bttnFormTxt.Text
                 ElseIf myOp.LBracket = True Or myOp.RBracket = True Then
                     Dim myNewOp As New frmReports2.Operation
                     myNewOp.Text = bttnFormTxt.Text
-                    newFormula.Operations.Add(myNewOp)
+                    myFormula.Operations.Add(myNewOp)
                     CheckPoint()
                     txtCalc.Text &= bttnFormTxt.Text
                     bttnFormTxt.Text = Nothing
                 End If
+            End If
+            If Not blnNewFormula Then
+                If radiogroupFormula.SelectedIndex = 0 Then myDocFormula.Formula = myFormula Else myDocFormula.Statement.Conditions.Item(FormulaDetailIndex()) = myFormula
             End If
 
         End If
@@ -213,10 +226,14 @@ Partial Public Class frmReportFormula
                         ' A digit after a pending point replaces the display's trailing "0".
                         ' Example: display "12.0" and Number "12", then key 5, gives display
                         ' "12.5" and Number 12.5.
-                        Dim temp As Double = myOp.Number.ToString + "." + sender.text
-                        myOp.Number = temp.ToString
+                        Dim temp As String = myOp.Number.ToString + "." + sender.text
+                        myOp.Number = temp
                         txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 1) + sender.text.ToString
                         blnPoint = False
+                    ElseIf InStr(myOp.Number, ".") > 0 Then
+                        ' Digits after the point are appended as typed, so a zero among them stays.
+                        myOp.Number = myOp.Number & sender.text
+                        txtCalc.Text += sender.text
                     Else
                         Dim temp As Double = myOp.Number + sender.text
                         myOp.Number = temp.ToString
@@ -228,10 +245,13 @@ Partial Public Class frmReportFormula
                     If Not myOp.Number = Nothing Then
 
                         If blnPoint Then
-                            Dim temp As Double = myOp.Number + "." + sender.text
-                            myOp.Number = temp.ToString
+                            Dim temp As String = myOp.Number.ToString + "." + sender.text
+                            myOp.Number = temp
                             txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 1) + sender.text
                             blnPoint = False
+                        ElseIf InStr(myOp.Number, ".") > 0 Then
+                            myOp.Number = myOp.Number & sender.text
+                            txtCalc.Text += sender.text
                         Else
                             Dim temp As Double = myOp.Number + sender.text
                             myOp.Number = temp.ToString
@@ -333,10 +353,10 @@ Partial Public Class frmReportFormula
         ' Any key other than a digit drops that placeholder and clears the flag. The caller must
         ' run this before appending its own text, because it cuts the last display character.
         If blnPoint Then
-            txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 1)
+            txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 2)
             Dim myOp As frmReports2.Operation = myFormula.Operations(myFormula.Operations.Count - 1)
             If Not myOp.Number = Nothing Then
-                Dim temp As Double = Mid(myOp.Number.ToString, 1, myOp.Number.ToString.Length - 2)
+                Dim temp As Double = myOp.Number.ToString
                 myOp.Number = temp.ToString
             End If
             blnPoint = False
