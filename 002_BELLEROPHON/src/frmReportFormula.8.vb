@@ -202,10 +202,14 @@ Partial Public Class frmReportFormula
                     Dim sField As New frmReports2.Field
                     ' ItemIndex and SelectedIndex address rows by position, so each combo's items
                     ' must be listed in the same order as its source table or list. An index of -1
-                    ' throws.
-                    sField.ActName = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sACTFIELD")
-                    sField.Name = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sFRFIELD")
-                    sField.Table = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sTABLE")
+                    ' throws, except here, where the field already on the condition is kept.
+                    If lookupThenField.ItemIndex >= 0 Then
+                        sField.ActName = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sACTFIELD")
+                        sField.Name = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sFRFIELD")
+                        sField.Table = myMum.myFieldTable.Rows(lookupThenField.ItemIndex)("sTABLE")
+                    Else
+                        sField = newFormula.sThen.ifField
+                    End If
                     sThen.ifField = sField
                     newFormula.sText = newFormula.sText & sField.Name
                 Case "Running Total"
