@@ -113,9 +113,12 @@ Public Class frmReportParam
                     ' append to the old condition.
                     sWhere = " WHERE "
                     iALoop = 0
-                    ' The loop stops at the first row whose Value is still DBNull. That flag then
-                    ' cancels the close, and rows before that one have already been added to the
-                    ' parent's tables.
+                    For Each drCheck As DataRow In myParamTable.Rows
+                        If drCheck("Value") Is System.DBNull.Value Then bEMpty = True
+                    Next
+                    ' Every row is checked first. If any Value is still DBNull the loop does not
+                    ' run, that flag then cancels the close, and nothing is added to the parent's
+                    ' tables.
                     Do While iALoop < myParamTable.Rows.Count And Not bEMpty
                         Dim drArray As DataRow = myParamTable.Rows(iALoop)
                         If Not drArray("Value") Is System.DBNull.Value Then
@@ -140,7 +143,7 @@ Public Class frmReportParam
                             myNewSelect("Operation") = drArray("Operation")
                             Dim sType As String = GetColumnDataType(drArray("Table"), drArray("Act Field"))
                             If sType = "datetime" Then
-                                myNewSelect("Value") = Format(CType(drArray("Value"), Date), "MM/dd/yyyy HH:mm:ss")
+                                myNewSelect("Value") = CType(drArray("Value"), Date).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
                             Else
                                 myNewSelect("Value") = drArray("Value")
                             End If
@@ -152,7 +155,21 @@ Public Class frmReportParam
                             myMum.mySelectTable.Rows.Add(myNewSelect)
                             myMum.arrParamFormIDs.Add(iNewFormID)
 
-                            Dim strForNumber As String = ""
+                            ' The operation is stored as words, for example "Less Than", and goes into
+                            ' the condition as its SQL operator.
+                            Dim strForNumber As String = "="
+                            Select Case drArray("Operation").ToString
+                                Case "Not Equal To"
+                                    strForNumber = "<>"
+                                Case "Less Than"
+                                    strForNumber = "<"
+                                Case "Less Than Or Equal To"
+                                    strForNumber = "<="
+                                Case "Greater Than"
+                                    strForNumber = ">"
+                                Case "Greater Than Or Equal To"
+                                    strForNumber = ">="
+                            End Select
                             Dim sValue As String
                             If sType = "bigint" Or _
                             sType = "int" Or _
@@ -168,16 +185,20 @@ Public Class frmReportParam
                                 sValue = drArray("Value").ToString
                                 Dim dNumber As Decimal
                                 ' A value that parses as a number in the current culture goes into
-                                ' the condition exactly as typed. Anything else is quoted as text.
+                                ' the condition in invariant form. Anything else is quoted as text.
                                 If Not Decimal.TryParse(sValue, Globalization.NumberStyles.Float Or Globalization.NumberStyles.AllowThousands, Globalization.CultureInfo.CurrentCulture, dNumber) Then
                                     sValue = QuoteLiteral(sValue)
+                                Else
+                                    sValue = dNumber.ToString(Globalization.CultureInfo.InvariantCulture)
+                                    ' The report's query takes the select row's value unquoted too.
+                                    If sType <> "binary" And sType <> "varbinary" Then myNewSelect("Value") = sValue
                                 End If
 
                             ElseIf sType = "datetime" Or _
                              sType = "smalldatetime" Then
                                 ' Dates use month/day/year order with a 24-hour time, independent
                                 ' of the user's culture.
-                                sValue = "'" & Format(CType(drArray("Value"), Date), "MM/dd/yyyy HH:mm:ss") & "'"
+                                sValue = "'" & CType(drArray("Value"), Date).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
                             Else
                                 ' Embedded single quotes are doubled, so it's becomes 'it''s'.
                                 sValue = QuoteLiteral(drArray("Value").ToString)
@@ -293,7 +314,7 @@ Public Class frmReportParam
                     repoValue.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.None
                 Case "binary", "varbinary"
                     sFormat = "[01]+"
-                    repoValue.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+                    repoValue.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
             End Select
             repoValue.Mask.EditMask = sFormat
             repoValue.EditFormat.FormatString = sFormat
