@@ -60,8 +60,8 @@ Partial Public Class frmReportRelations
     End Sub
 
     Private Sub PopLinks()
+        Dim myRS As New Recordset
         Try
-            Dim myRS As New Recordset
             Dim bFound As Boolean
             BuildLinkTable()
             ' Each link row points to its partner through iLINKID, so a pair comes back once from
@@ -108,6 +108,8 @@ Partial Public Class frmReportRelations
             End If
         Catch ex As Exception
             cMsgBoxOK("OK", "There was an error populating the report links", "Error", False, False)
+        Finally
+            If (myRS.State And CInt(ObjectStateEnum.adStateOpen)) <> 0 Then myRS.Close()
         End Try
     End Sub
 
