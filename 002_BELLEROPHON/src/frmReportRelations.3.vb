@@ -127,16 +127,16 @@ Partial Public Class frmReportRelations
                     DataR = gridviewLinks.GetDataRow(gridviewLinks.FocusedRowHandle)
                     lgLinkID = DataR("Link ID")
 
-                    myExecString = "DELETE FROM agREPORTLINKS WHERE" & _
-                    " SYSREPORTLINKS=" & lgLinkID.ToString & " OR iLINKID=" & lgLinkID.ToString
-                    myExec.CommandText = myExecString
-                    myExec.Connection = myDad.myOleConnection
-
-                    myExec.ExecuteNonQuery()
-
-                    mySQLString = "SELECT DISTINCT SYSREPORTFIELDS FROM agREPORTFIELDSDET WHERE SYSREPORTLINKS=" & DataR("Link ID").ToString
+                    ' Each field detail on either side of the link, with the table at its far end,
+                    ' where the rest of that field's chain goes on.
+                    mySQLString = "SELECT agREPORTFIELDSDET.SYSREPORTFIELDSDET, agREPORTFIELDSDET.SYSREPORTFIELDS, agREPORTLINKS_1.sTABLE AS TABLE2 " & _
+                        "FROM agREPORTFIELDSDET INNER JOIN agREPORTLINKS ON agREPORTFIELDSDET.SYSREPORTLINKS = agREPORTLINKS.SYSREPORTLINKS " & _
+                        "INNER JOIN agREPORTLINKS AS agREPORTLINKS_1 ON agREPORTLINKS.iLINKID = agREPORTLINKS_1.SYSREPORTLINKS " & _
+                        "WHERE agREPORTLINKS.SYSREPORTLINKS=? OR agREPORTLINKS.iLINKID=?"
                     Dim myCmd As New OleDbCommand(mySQLString, myDad.myOleConnection)
                     myCmd.CommandType = CommandType.Text
+                    myCmd.Parameters.AddWithValue("?", lgLinkID)
+                    myCmd.Parameters.AddWithValue("?", lgLinkID)
 
                     Dim myRead1 As OleDbDataReader = myCmd.ExecuteReader()
                     Dim lngdeleteids As String = ""
@@ -144,10 +144,14 @@ Partial Public Class frmReportRelations
                     Dim bln As Boolean = True
                     Dim strTable As String = DataR("Table 1")
                     While myRead1.Read()
-                        lngdeleteids = ""
+                        lngdeleteids = " WHERE SYSREPORTFIELDSDET=" & myRead1("SYSREPORTFIELDSDET").ToString
+                        bln = True
+                        strTable = myRead1("TABLE2")
+                        Dim lstWalked As New List(Of String)
                         While bln
                             bln = False
-                            tblSELECTDIST = "SELECT SYSREPORTFIELDSDET, agREPORTLINKS_1.sTABLE AS TABLE2" & _
+                            lstWalked.Add(strTable)
+                            tblSELECTDIST = "SELECT SYSREPORTFIELDSDET, agREPORTLINKS_1.sTABLE AS TABLE2 " & _
                                 "FROM agREPORTLINKS INNER JOIN " & _
                                 "agREPORTLINKS AS agREPORTLINKS_1 ON agREPORTLINKS.iLINKID = agREPORTLINKS_1.SYSREPORTLINKS LEFT OUTER JOIN " & _
                                 "agREPORTFIELDSDET INNER JOIN agREPORTFIELDS ON agREPORTFIELDSDET.SYSREPORTFIELDS = agREPORTFIELDS.SYSREPORTFIELDS ON agREPORTLINKS.SYSREPORTLINKS = " & _
@@ -155,7 +159,7 @@ Partial Public Class frmReportRelations
                                 "WHERE agREPORTFIELDS.SYSREPORTFIELDS = " & myRead1("SYSREPORTFIELDS").ToString & _
                                 " AND agREPORTLINKS.sTABLE='" & strTable & "'"
 
-                            Dim myCmd2 As New OleDbCommand(mySQLString, myDad.myOleConnection)
+                            Dim myCmd2 As New OleDbCommand(tblSELECTDIST, myDad.myOleConnection)
                             myCmd.CommandType = CommandType.Text
 
                             Dim myRead2 As OleDbDataReader = myCmd2.ExecuteReader()
@@ -169,6 +173,8 @@ Partial Public Class frmReportRelations
                                     lngdeleteids &= " OR SYSREPORTFIELDSDET=" & myRead2("SYSREPORTFIELDSDET").ToString
                                 End If
                             End While
+                            ' A chain that leads back to a table already walked ends there.
+                            If lstWalked.Contains(strTable) Then bln = False
                         End While
 
                         If lngdeleteids <> "" Then
@@ -181,7 +187,14 @@ Partial Public Class frmReportRelations
 
                     End While
 
-                    myLinkTable.Rows.RemoveAt(gridviewLinks.FocusedRowHandle)
+                    myExecString = "DELETE FROM agREPORTLINKS WHERE" & _
+                    " SYSREPORTLINKS=" & lgLinkID.ToString & " OR iLINKID=" & lgLinkID.ToString
+                    myExec.CommandText = myExecString
+                    myExec.Connection = myDad.myOleConnection
+
+                    myExec.ExecuteNonQuery()
+
+                    myLinkTable.Rows.Remove(DataR)
                 Catch ex As Exception
                     cMsgBoxOK("OK", "There was an error removing the link", "Error", False, False)
                 End Try
@@ -251,6 +264,8 @@ Partial Public Class frmReportRelations
     Private Sub txtFrName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFrName.KeyUp
         If e.KeyCode = Keys.Enter Then
             AddField()
+
+            myMum.RefreshFieldList()
         End If
     End Sub
 
