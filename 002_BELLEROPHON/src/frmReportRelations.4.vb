@@ -96,9 +96,9 @@ Partial Public Class frmReportRelations
                 ' match, so the insert goes ahead.
                 Do While iALoop < myFieldParametersTable.Rows.Count And oRes = False
                     If myFieldParametersTable.Rows(iALoop)("sTABLENAME") = comboTableParam.SelectedItem.ToString _
-                    And myFieldParametersTable.Rows(iALoop)("sTABLENAME") = comboFieldParam.SelectedItem.ToString _
-                    And myFieldParametersTable.Rows(iALoop)("sTABLENAME") = comboOperationParam.SelectedItem.ToString _
-                    And myFieldParametersTable.Rows(iALoop)("sTABLENAME") = txtValParam.EditValue.ToString Then
+                    And myFieldParametersTable.Rows(iALoop)("sCOLUMNNAME") = comboFieldParam.SelectedItem.ToString _
+                    And myFieldParametersTable.Rows(iALoop)("sOPERATION") = comboOperationParam.SelectedItem.ToString _
+                    And myFieldParametersTable.Rows(iALoop)("sVALUE") = txtValParam.EditValue.ToString Then
                         oRes = True
                     End If
                     iALoop = iALoop + 1
