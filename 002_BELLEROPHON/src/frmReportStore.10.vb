@@ -52,6 +52,7 @@ Partial Public Class frmReportStore
         ' A keyset cursor is used so that RecordCount holds the real row count for the progress
         ' bar and the status text.
         rsHDR.Open(sqlstr, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+        Try
         setupProgBar(rsHDR.RecordCount)
 
         If rsHDR.EOF = False Then
@@ -68,6 +69,13 @@ Partial Public Class frmReportStore
                 y = 0
                 thick = 0
                 rad = 0
+                ' Rows without a groove y or z value cannot be placed and are passed over.
+                If IsDBNull(rsHDR.Fields("sGROOVE" & groovePos & "y").Value) OrElse IsDBNull(rsHDR.Fields("sGROOVE" & groovePos & "z").Value) Then
+                    benProgBar.PerformStep()
+                    benProgBar.Update()
+                    rsHDR.MoveNext()
+                    Continue Do
+                End If
                 ' The groove runs across the whole panel at an offset from one edge. For example,
                 ' with grooveNum 2, sX = 600 and sGROOVE3y = 18, it runs from (582, 0) to (582,
                 ' sY). With grooveNum 1 it runs along X at y = offset.
@@ -123,9 +131,11 @@ Partial Public Class frmReportStore
                 rsHDR.MoveNext()
             Loop
         End If
+        Finally
         rsHDR.Close()
         benProgBar.Position = 0
         benProgBar.Visible = False
+        End Try
     End Sub
 
     Private Sub btnEdgeConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdgeConvert.Click
@@ -187,7 +197,13 @@ Partial Public Class frmReportStore
         'do the backup
         sqlstr = "SELECT * INTO s3STOCKSUPPS_" & Format(Now(), "ddMMyyyy_HHmm").ToString & " FROM s3STOCKSUPPS"
         BarSelCMD.CommandText = sqlstr
-        BarSelCMD.ExecuteScalar()
+        Try
+            BarSelCMD.ExecuteScalar()
+        Catch ex As Exception
+            lblStat.Text = "Backup failed: " & ex.Message
+            SimpleButton3.Enabled = True
+            Exit Sub
+        End Try
 
         'find out what should be deleted
         sqlstr = "SELECT DISTINCT s3STOCKDESCRIPTION.sSTOCKID, s3STOCKDESCRIPTION.sOURCODE, s3RANGES.rRANGENAME, "
@@ -209,6 +225,7 @@ Partial Public Class frmReportStore
         sqlstr = sqlstr & "ORDER BY s3STOCKDESCRIPTION.sOURCODE, s3RANGES.rRANGENAME"
         BarSelCMD.CommandText = sqlstr
         BarSelCMD.CommandTimeout = 0
+        DelCMD.CommandTimeout = 0
 
         lblStat.Text = "Retrieving records..."
         lblStat.Refresh()
