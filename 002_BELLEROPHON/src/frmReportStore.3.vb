@@ -81,9 +81,9 @@ Partial Public Class frmReportStore
     ''' SubItems(0) as the SYSID, (1) as the name and (2) as the system flag text.
     ''' </summary>
     Private Sub GetReports()
+        Dim rsData As New ADODB.Recordset
         Try
             Dim strSQL As String = ""
-            Dim rsData As New ADODB.Recordset
             Dim nuItem As ListViewItem
             Dim sID As String
 
@@ -134,6 +134,7 @@ Partial Public Class frmReportStore
 
 
         Catch ex As Exception
+            If rsData.State = ADODB.ObjectStateEnum.adStateOpen Then rsData.Close()
             cMsgBoxOK("Ok", "Error Getting Report List.", "Error", False, False)
         End Try
     End Sub
@@ -356,6 +357,7 @@ Partial Public Class frmReportStore
             ' The button stays disabled while the routine runs, so it can't be started twice from
             ' the screen.
             Me.Button1.Enabled = False
+            Try
 
             Dim myComm As New OleDb.OleDbCommand
 
@@ -411,6 +413,12 @@ Partial Public Class frmReportStore
             End If
 
             rsPRICES.Close()
+            Catch ex As Exception
+                If rsPRICES.State = ADODB.ObjectStateEnum.adStateOpen Then rsPRICES.Close()
+                Me.Button1.Enabled = True
+                cMsgBoxOK("Ok", "Error Updating Prices.", "Error", False, False)
+                Exit Sub
+            End Try
 
             Me.Button1.Enabled = True
             cMsgBoxOK("Ok", updCount.ToString & " Prices Updated.", "Done", False, False)
@@ -424,6 +432,7 @@ Partial Public Class frmReportStore
             Dim myCount As Integer = 0
 
             Me.Button2.Enabled = False
+            Try
 
             Dim myComm As New OleDb.OleDbCommand
 
@@ -471,6 +480,12 @@ Partial Public Class frmReportStore
             End If
 
             rsUNIT.Close()
+            Catch ex As Exception
+                If rsUNIT.State = ADODB.ObjectStateEnum.adStateOpen Then rsUNIT.Close()
+                Me.Button2.Enabled = True
+                cMsgBoxOK("Ok", "Error Updating Codes.", "Error", False, False)
+                Exit Sub
+            End Try
 
             Me.Button2.Enabled = True
             cMsgBoxOK("Ok", myCount.ToString & " Codes Updated.", "Done", False, False)
