@@ -79,9 +79,8 @@ Partial Public Class frmReportStore
                             Replace(Trim(myRecSet.Fields("hPRIORITY").Value.ToString), "'", "''") & "'"
                         cmdInsEx.CommandText = tmpSQL
                         cmdInsEx.Connection = myDad.myOleConnection
-                        ' When no priority matches, ExecuteScalar returns Nothing. The ToString
-                        ' call in the insert then throws and the outer Catch ends the transfer. A
-                        ' failed query instead leaves DBNull, which is written as an empty string.
+                        ' When no priority matches, ExecuteScalar returns Nothing. A failed query
+                        ' instead leaves DBNull. Either is written as an empty string.
                         myPriorityName = cmdInsEx.ExecuteScalar
                     Catch tmpError As Exception
                         cMsgBoxOK("OK", "There was an error getting a staff ID", "Error")
@@ -102,6 +101,8 @@ Partial Public Class frmReportStore
                     End Try
 
                     'get status id
+                    ' The status goes into the insert unquoted, so no match (Nothing) or a failed
+                    ' query (DBNull) is written as NULL.
                     myStatusName = System.DBNull.Value
                     Try
                         tmpSQL = "SELECT SYSHELPDESKSTATUS FROM agHELPDESKSTATUS WHERE sSTATUS='" & _
@@ -139,7 +140,7 @@ Partial Public Class frmReportStore
                     myRecSet.Fields("SYSID").Value.ToString & "," & _
                     myRecSet.Fields("RequestFrom ID").Value.ToString & ",'" & _
                     Format(myRecSet.Fields("hESTJOBTIME").Value, "MM/dd/yyyy") & "','" & _
-                    myPriorityName.ToString & "','" & _
+                    Convert.ToString(myPriorityName) & "','" & _
                     Format(myRecSet.Fields("hDATE").Value, "MM/dd/yyyy") & "','" & _
                     Format(myRecSet.Fields("hTIME").Value, "HH:mm:ss") & "'," & _
                     tmpInfoID.ToString & "," & _
@@ -150,7 +151,7 @@ Partial Public Class frmReportStore
                     ' The notes get no quotes here, so whatever StringFix returns is used as the
                     ' whole SQL literal.
                     tmpSQL = tmpSQL & StringFix(tmpNote) & "," & _
-                    myStatusName.ToString & ",'" & _
+                    If(myStatusName Is Nothing OrElse IsDBNull(myStatusName), "NULL", myStatusName.ToString) & ",'" & _
                     Format(myRecSet.Fields("hLASTDATE").Value, "MM/dd/yyyy") & "','" & _
                     Format(myRecSet.Fields("hLASTTIME").Value, "HH:mm:ss") & "','Staff','False')"
 
@@ -279,6 +280,8 @@ Partial Public Class frmReportStore
             ' Any error not caught inside the loop ends the whole transfer at the current job.
             ' Jobs already inserted stay in place.
             cMsgBoxOK("OK", "There was an error transfering the helpdesk jobs", "Error")
+        Finally
+            If (myRecSet.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then myRecSet.Close()
         End Try
     End Sub
 
