@@ -233,7 +233,7 @@ Partial Public Class frmReportStore
             End If
 
             AddLVItem(lvProdConv, "Start of renaming existing codes to the new codes...")
-            rsIXDETRA.MoveFirst()
+            If rsIXDETRA.RecordCount > 0 Then rsIXDETRA.MoveFirst()
             iError = 0
             iOK = 0
             iCount = 1
@@ -264,7 +264,7 @@ Partial Public Class frmReportStore
             AddLVItem(lvProdConv, iOK.ToString & " codes renamed. " & iError.ToString & " errors.")
 
             AddLVItem(lvProdConv, "Start of adding routing to the new codes...")
-            rsIXDETRA.MoveFirst()
+            If rsIXDETRA.RecordCount > 0 Then rsIXDETRA.MoveFirst()
             iError = 0
             iOK = 0
             iCount = 1
