@@ -157,6 +157,8 @@ Partial Public Class frmReportStore
 
                     Try
 
+                        defaultSuppID = 0
+
                         'now get ranges and rangeCosting id's
                         retailRangeCostID = s3GBCode.GetID("SYSID", "s3STOCKRANGECOSTING", "sSTOCKID=" & rs.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & retailRangeID.ToString, myDad)
                         commRangeCostID = s3GBCode.GetID("SYSID", "s3STOCKRANGECOSTING", "sSTOCKID=" & rs.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & commRangeID.ToString, myDad)
@@ -293,6 +295,8 @@ Partial Public Class frmReportStore
                         ' Any failure moves on to the next product. Rows already inserted for the
                         ' failed product are kept, because no transaction wraps them.
                         myErrorCount += 1
+                        If rs2.State <> ADODB.ObjectStateEnum.adStateClosed Then rs2.Close()
+                        If rs3.State <> ADODB.ObjectStateEnum.adStateClosed Then rs3.Close()
                     End Try
 
                     lblStat.Text = "Record " & myCount.ToString & " of " & rs.RecordCount.ToString & " " & myErrorCount.ToString & " errors."
