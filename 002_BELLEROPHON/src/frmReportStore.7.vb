@@ -18,7 +18,8 @@ Partial Public Class frmReportStore
         ' OLE DB connection for every write and lookup.
         myJobsCommand.ActiveConnection = myDad.myConnection
         myJobsCommand.Open(iStr)
-        myJobsCommand.MoveFirst()
+        Try
+        If Not (myJobsCommand.BOF And myJobsCommand.EOF) Then myJobsCommand.MoveFirst()
 
 
         Do While Not myJobsCommand.EOF
@@ -118,7 +119,8 @@ theplace:
                 myjobinfoCommand.CommandText = mystring2
                 myjobinfoCommand.Parameters.AddWithValue("@sdesc", If(helpdeskjobTYPE, ""))
                 Try
-                    jobinfoid = myjobinfoCommand.ExecuteScalar
+                    Dim foundid As Object = myjobinfoCommand.ExecuteScalar
+                    If foundid IsNot Nothing Then jobinfoid = CStr(foundid)
                 Catch myIssue As Exception
 
                 End Try
@@ -153,7 +155,8 @@ theplace:
                 myJBCommand.Connection = myDad.myOleConnection
                 myJBCommand.ExecuteScalar()
             Catch ex As Exception
-
+                myJobsCommand.MoveNext()
+                Continue Do
             End Try
 
 
@@ -236,9 +239,11 @@ theplace2:
             myJobsCommand.MoveNext()
 
         Loop
+        Finally
         myJobsCommand.Close()
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        End Try
 
     End Sub
 
