@@ -22,8 +22,10 @@ Partial Public Class frmReportStore
         myRs.ActiveConnection = myDad.myConnection
         myRs.Open(mysql)
         ' ADODB raises an error on MoveFirst when the table is empty.
-        myRs.MoveFirst()
+        Try
+        If myRs.EOF = False Then myRs.MoveFirst()
         While myRs.EOF = False
+            sysid = 0
             ' Several old systems map to the same new code, e.g. 45963, 45965 and 45966 all give
             ' 75205853, so the old value cannot be recovered from the new one.
             If myRs.Fields("hAFFECTEDSYSTEM").Value.ToString = "45957" Then
@@ -101,13 +103,14 @@ Partial Public Class frmReportStore
             mysql7 = mysql7 & nextSid.ToString & "','"
             mysql7 = mysql7 & sysid.ToString & "',"
             mysql7 = mysql7 & "NULL )"
-            ' Failures here and in the later steps are swallowed, so the remaining steps still run
-            ' for this ticket.
+            ' A failed insert here or in the later steps is passed on, so the conversion stops
+            ' with a message before the remaining steps for this ticket.
             Try
                 myoleDbCommand.CommandText = mysql7
                 myoleDbCommand.Connection = myDad.myOleConnection
-                myoleDbCommand.ExecuteScalar()
+                If sysid <> 0 Then myoleDbCommand.ExecuteScalar()
             Catch ex As Exception
+                Throw
             End Try
 
             ' This default subtype is kept if either lookup fails or finds no row.
@@ -153,6 +156,7 @@ Partial Public Class frmReportStore
                 myoleDbCommand.Parameters.AddWithValue("@itypeid", intypeSid)
                 myoleDbCommand.ExecuteScalar()
             Catch ex As Exception
+                Throw
             End Try
 
             Dim myOledbcommand2 As New OleDb.OleDbCommand
@@ -166,13 +170,18 @@ Partial Public Class frmReportStore
             Try
                 in2se = myOledbcommand2.ExecuteScalar
             Catch ex As Exception
+                Throw
             End Try
 
-            ' An error raised outside the Try blocks, such as reading hjobtype, ends the whole
-            ' loop instead of skipping the row.
+            ' Any other error, such as reading hjobtype, also ends the whole loop with the
+            ' message.
             myRs.MoveNext()
         End While
+        Catch ex As Exception
+            cMsgBoxOK("OK", "Error converting the job types: " & ex.Message, "Error", False, False)
+        Finally
         myRs.Close()
+        End Try
     End Sub
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         addintypes()
