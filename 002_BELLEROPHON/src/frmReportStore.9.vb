@@ -62,7 +62,8 @@ Partial Public Class frmReportStore
         strSQL = strSQL & " (s3STOCKSTRUCTURE.sEDGE4 = 'TRUE') OR"
         strSQL = strSQL & " (s3STOCKSTRUCTURE.EDGE1TYPE IS NOT NULL) OR"
         strSQL = strSQL & " (s3STOCKSTRUCTURE.EDGE2TYPE IS NOT NULL) OR"
-        strSQL = strSQL & " (s3STOCKSTRUCTURE.EDGE3TYPE IS NOT NULL)) "
+        strSQL = strSQL & " (s3STOCKSTRUCTURE.EDGE3TYPE IS NOT NULL) OR"
+        strSQL = strSQL & " (s3STOCKSTRUCTURE.EDGE4TYPE IS NOT NULL)) "
         ' A stockID of zero or less processes every stock structure row.
         If stockID > 0 Then
             strSQL = strSQL & " AND s3STOCKSTRUCTURE.SSTOCKID = " & stockID
@@ -224,6 +225,7 @@ finish:
 
         Call setupProgBar(rsStockMaster.RecordCount)
 
+        Try
         If Not rsStockMaster.EOF Then
             rsStockMaster.MoveFirst()
             Do While Not rsStockMaster.EOF
@@ -298,6 +300,9 @@ finish:
                 rsStockMaster.MoveNext()
             Loop
         End If
+        Finally
+            rsStockMaster.Close()
+        End Try
 
         benProgBar.Position = 0
         benProgBar.Visible = False
