@@ -608,6 +608,7 @@ Partial Public Class frmReportStore1
                             Catch ex As Exception
                                 cMsgBoxOK("Ok", "Error assigning report " + gvReports.GetRowCellValue(i, "Report Name"), "Error", False, False)
                             End Try
+                            gvReports.SetRowCellValue(i, "Tick", False)
                         Else
                             alreadyAssigned = True
 
