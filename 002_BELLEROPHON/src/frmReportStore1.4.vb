@@ -97,7 +97,8 @@ Partial Public Class frmReportStore1
         SySJobRecordSet.ActiveConnection = myDad.myConnection
 
         SySJobRecordSet.Open(strSQL)
-        SySJobRecordSet.MoveFirst()
+        Try
+        If Not SySJobRecordSet.EOF Then SySJobRecordSet.MoveFirst()
 
 
         Do While Not SySJobRecordSet.EOF
@@ -173,7 +174,7 @@ Partial Public Class frmReportStore1
                 ' description.
                 newSeedCommand3.Parameters.AddWithValue("@sdesc", If(JobInfoText, ""))
                 Try
-                    JobInfoType = newSeedCommand3.ExecuteScalar
+                    JobInfoType = If(newSeedCommand3.ExecuteScalar, JobInfoType)
                 Catch ex As Exception
 
                 End Try
@@ -196,7 +197,8 @@ Partial Public Class frmReportStore1
                 newSeedCommand.Connection = myDad.myOleConnection
                 newSeedCommand.ExecuteScalar()
             Catch ex As Exception
-
+                SySJobRecordSet.MoveNext()
+                Continue Do
             End Try
             ' Links the job to the info row inserted above through newJobInfoID, so that row is
             ' written first.
@@ -261,9 +263,10 @@ Partial Public Class frmReportStore1
 
         Loop
 
-
+        Finally
         SySJobRecordSet.Close()
         Cursor.Current = Cursors.Default
+        End Try
 
     End Sub
     Public Function GetNewCustServSeed() As Long
