@@ -15,11 +15,12 @@ Partial Public Class frmReportStore1
 
         oDsp.ActiveConnection = myDad.myConnection
         oDsp.Open(mySQL)
-        oDsp.MoveFirst()
+        Try
+        If Not oDsp.EOF Then oDsp.MoveFirst()
         Do While oDsp.EOF = False
             ' Each affected-system value maps to one type ID, and several systems share the same
-            ' type. A value with no match leaves lTYPEID as set for the previous row, or 0 on the
-            ' first row.
+            ' type. A value with no match leaves lTYPEID at 0, and no system row is written.
+            lTYPEID = 0
             If oDsp.Fields("hAFFECTEDSYSTEM").Value.ToString = "45957" Then
                 lTYPEID = 75205834
             ElseIf oDsp.Fields("hAFFECTEDSYSTEM").Value.ToString = "45960" Then
@@ -101,17 +102,17 @@ Partial Public Class frmReportStore1
             sString = sString & lTYPEID.ToString & "',"
             sString = sString & "NULL )"
 
-            ' A failed insert is ignored and the row continues with the job-type insert and the
-            ' update.
+            ' A failed insert is passed on, so the conversion stops with a message before the
+            ' job-type insert and the update.
             Try
                 myADOCmd.CommandText = sString
                 myADOCmd.Connection = myDad.myOleConnection
-                myADOCmd.ExecuteScalar()
+                If lTYPEID <> 0 Then myADOCmd.ExecuteScalar()
             Catch ex As Exception
-
+                Throw
             End Try
 
-            ' This is the fallback kept when the description lookup or the sub lookup throws.
+            ' This is the fallback kept when the description lookup or the sub lookup throws or finds nothing.
             Dim sJobTYPE As String = "73168951"
             Dim myTypeCmd As New OleDbCommand
 
@@ -130,7 +131,8 @@ Partial Public Class frmReportStore1
                 myADOCmd2.CommandText = scmds
                 myADOCmd2.Parameters.AddWithValue("?", sJobtypeDesc)
                 Try
-                    sJobTYPE = myADOCmd2.ExecuteScalar
+                    Dim oSub As Object = myADOCmd2.ExecuteScalar
+                    If oSub IsNot Nothing Then sJobTYPE = oSub
                 Catch ex As Exception
 
                 End Try
@@ -153,7 +155,7 @@ Partial Public Class frmReportStore1
                 myADOCmd.Connection = myDad.myOleConnection
                 myADOCmd.ExecuteScalar()
             Catch ex As Exception
-
+                Throw
             End Try
 
             Dim myADOCmd3 As New OleDbCommand
@@ -166,11 +168,15 @@ Partial Public Class frmReportStore1
             Try
                 iMaxID = myADOCmd3.ExecuteScalar
             Catch ex As Exception
-
+                Throw
             End Try
             oDsp.MoveNext()
         Loop
+        Catch ex As Exception
+            cMsgBoxOK("OK", "Error converting the job types: " & ex.Message, "Error", False, False)
+        Finally
         oDsp.Close()
+        End Try
     End Sub
 
     ''' <summary>
