@@ -265,7 +265,7 @@ Partial Public Class frmReportStore1
                             ' The clipboard gets the SQL batch as well as the error, so the
                             ' failing statements can be checked.
                             Clipboard.SetText(ex.ToString() & System.Environment.NewLine & querySQL)
-                            Exit Sub
+                            Exit Do
                         End Try
 
                     End If
@@ -275,6 +275,7 @@ Partial Public Class frmReportStore1
                 myE2kRecordset.MoveNext()
             Loop
         End If
+        myE2kRecordset.Close()
         dradetixProgBar.Position = 0
         dradetixProgBar.Visible = False
 
