@@ -54,6 +54,7 @@ Partial Public Class frmReportStore1
         ' A keyset cursor is opened so RecordCount returns the real row count for the progress bar
         ' and status label.
         rs2.Open(curSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+        Try
         setupProgBar(rs2.RecordCount)
         If Not rs2.EOF Then
             rs2.MoveFirst()
@@ -64,6 +65,13 @@ Partial Public Class frmReportStore1
                 ' Coordinates are reset for each row so no values carry over from the previous
                 ' item.
                 curX = 0 : lastX = 0 : curY = 0 : lastY = 0 : curZ = 0 : lastZ = 0
+                ' Rows without a groove y or z value cannot be placed and are passed over.
+                If IsDBNull(rs2.Fields("sGROOVE" & curGroove & "y").Value) OrElse IsDBNull(rs2.Fields("sGROOVE" & curGroove & "z").Value) Then
+                    dradetixProgBar.PerformStep()
+                    dradetixProgBar.Update()
+                    rs2.MoveNext()
+                    Continue Do
+                End If
                 'Determine groove direction
                 Select Case grooveNum
                     Case 1
@@ -123,7 +131,9 @@ Partial Public Class frmReportStore1
                 rs2.MoveNext()
             Loop
         End If
-        rs2.Close()
+        Finally
+            rs2.Close()
+        End Try
         dradetixProgBar.Position = 0
         dradetixProgBar.Visible = False
     End Sub
