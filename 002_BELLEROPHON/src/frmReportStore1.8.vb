@@ -72,6 +72,7 @@ Partial Public Class frmReportStore1
         Try
             myCMD.ExecuteScalar()
         Catch ex As Exception
+            s3GBCode.cMsgBoxOK("OK", "Error adding the analysis info. The report setup tables may be empty or only partly rebuilt: " & ex.Message, "Error", False, False)
         End Try
 
         Cursor.Current = Cursors.Arrow
@@ -101,11 +102,17 @@ Partial Public Class frmReportStore1
         lblStat.Text = "Backing up table..."
         lblStat.Refresh()
         ' The backup table name carries the time as ddMMyyyy_HHmm. A second run within the same
-        ' minute targets an existing table, so SELECT INTO fails. This call is outside any Try, so
-        ' the exception leaves the handler before any delete runs.
+        ' minute targets an existing table, so SELECT INTO fails. A failure is reported and the
+        ' handler returns before any delete runs.
         sSQL = "SELECT * INTO s3STOCKSUPPS_" & Format(Now(), "ddMMyyyy_HHmm").ToString & " FROM s3STOCKSUPPS"
         tCMD_Del.CommandText = sSQL
-        tCMD_Del.ExecuteScalar()
+        Try
+            tCMD_Del.ExecuteScalar()
+        Catch ex As Exception
+            lblStat.Text = "Backup failed: " & ex.Message
+            SimpleButton3.Enabled = True
+            Exit Sub
+        End Try
 
         ' Builds one row per product and range. DISTINCT collapses the rows that the join yields
         ' once per supplier link.
@@ -134,8 +141,10 @@ Partial Public Class frmReportStore1
         sSQL += "ORDER BY s3STOCKDESCRIPTION.sOURCODE, s3RANGES.rRANGENAME"
 
         tCMD_Del.CommandText = sSQL
-        ' Zero means no time limit. It stays on this command for every delete in the loop below.
+        ' Zero means no time limit: for the query, run on tCMD_Sel, and for every delete in the
+        ' loop below.
         tCMD_Del.CommandTimeout = 0
+        tCMD_Sel.CommandTimeout = 0
         lblStat.Text = "Retrieving records..."
         lblStat.Refresh()
         tCMD_Sel.CommandText = sSQL
