@@ -58,6 +58,7 @@ Public Class frmReports
             Me.dgvDiv.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             Me.lblRepCount.Text = DtCust.Rows.Count.ToString & " reports listed."
         Catch ex As Exception
+            cMsgBoxOK("OK", "Unable to load the report list: " & ex.Message, "Error loading reports", True, True)
         End Try
     End Sub
 
@@ -167,6 +168,15 @@ Public Class frmReports
         ' Tab 0 holds the report list and is never closed. Any other tab is closed by disposing
         ' it.
         If Me.tcMain.SelectedIndex > 0 Then
+            For Each ctl As Control In Me.tcMain.SelectedTab.Controls
+                Dim rv As CrystalReportViewer = TryCast(ctl, CrystalReportViewer)
+                If rv IsNot Nothing AndAlso TypeOf rv.ReportSource Is ReportDocument Then
+                    Dim rd As ReportDocument = DirectCast(rv.ReportSource, ReportDocument)
+                    rv.ReportSource = Nothing
+                    rd.Close()
+                    rd.Dispose()
+                End If
+            Next
             Me.tcMain.SelectedTab.Dispose()
         End If
     End Sub
