@@ -120,7 +120,7 @@ Partial Public Class frmReports2
                     rstRecordset.MoveFirst()
                     ' iLinkID is the ID of whichever side of the first link row lies on the
                     ' field's own table. It is used in the final pass to find the field's alias.
-                    If myPrintField.Table = rstRecordset.Fields.Item("Table 1").Value Then
+                    If layerarray(0) = rstRecordset.Fields.Item("Table 1").Value Then
                         myPrintField.iLinkID = rstRecordset.Fields.Item("Link ID 1").Value
                     Else
                         myPrintField.iLinkID = rstRecordset.Fields.Item("Link ID 2").Value
@@ -216,13 +216,13 @@ Partial Public Class frmReports2
                                         Next j
                                     Else
                                         ' On failure, the walk goes back to the first row and
-                                        ' moves positionCount rows on. With 0 it stays on row 1.
-                                        ' With a recorded position of 3 it lands on row 4, because
+                                        ' moves positionCount - 1 rows on. With 0 it stays on row 1.
+                                        ' With a recorded position of 3 it lands on row 3, because
                                         ' Move counts from the first row.
                                         rstRecordset.MoveFirst()
                                         If rstRecordset.EOF Then
                                         End If
-                                        rstRecordset.Move(positionCount)
+                                        rstRecordset.Move(Math.Max(positionCount - 1, 0))
                                         arrHold = New ArrayList
                                     End If
 
@@ -320,7 +320,7 @@ Partial Public Class frmReports2
                                                 rstRecordset.MoveFirst()
                                                 If rstRecordset.EOF Then
                                                 End If
-                                                rstRecordset.Move(positionCount)
+                                                rstRecordset.Move(Math.Max(positionCount - 1, 0))
                                             End If
                                         Else
                                             ' The other field has no link rows of its own. Only
@@ -377,7 +377,7 @@ Partial Public Class frmReports2
                                                 rstRecordset.MoveFirst()
                                                 If rstRecordset.EOF Then
                                                 End If
-                                                rstRecordset.Move(positionCount)
+                                                rstRecordset.Move(Math.Max(positionCount - 1, 0))
                                             End If
                                         End If
                                         ' myRs was opened before the branch, so it is closed on
