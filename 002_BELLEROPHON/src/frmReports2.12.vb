@@ -110,7 +110,7 @@ Partial Public Class frmReports2
                         ' the column name with "@". A value equal to Nothing is turned into DBNull
                         ' in myStaticTable itself before it is copied.
                         For p = 1 To myReportStatic.Columns.Count - 1
-                            If myStaticTable.Rows(p - 1).Item("Value") = Nothing Then _
+                            If Not TypeOf myStaticTable.Rows(p - 1).Item("Value") Is DBNull AndAlso myStaticTable.Rows(p - 1).Item("Value") = Nothing Then _
                                 myStaticTable.Rows(p - 1).Item("Value") = DBNull.Value
                             ValuesRow.Item("@" & Mid(myReportStatic.Columns(p).ColumnName, 2)) =
                                                             myStaticTable.Rows(p - 1).Item("Value")
@@ -140,14 +140,19 @@ Partial Public Class frmReports2
                                     With adoStream
                                         .Type = StreamTypeEnum.adTypeBinary
                                         .Open()
-                                        .Write(myRS.Fields.Item(myFieldRec.Name))
+                                        .Write(myRS.Fields.Item(myFieldRec.Name).Value)
                                         .SaveToFile(cnstFILEPATH & "reportPic.jpg", SaveOptionsEnum.adSaveCreateOverWrite)
                                         .Close()
                                     End With
                                     adoStream = Nothing
                                     stmData = New FileStream(cnstFILEPATH & "reportPic.jpg", FileMode.Open, FileAccess.Read)
-                                    imgPic = Image.FromStream(stmData)
-                                    stmData.Close()
+                                    Try
+                                        Using srcPic As Image = Image.FromStream(stmData)
+                                            imgPic = New Bitmap(srcPic)
+                                        End Using
+                                    Finally
+                                        stmData.Close()
+                                    End Try
                                 End If
                                 ' arrTables is indexed by the table's column ordinal in
                                 ' myReportTables minus one, because column 0 there is "#". For
@@ -184,24 +189,22 @@ Partial Public Class frmReports2
                                 ' from an earlier run are not counted again.
                                 If iRows = 0 Then myReportTotal.List.Clear()
                                 Select Case rTotal.ResetType
-                                    Case "Change OF Field"
+                                    Case "Change Of Field"
                                         strResetGroupValue = ""
                                         strResetGroupValue = FixAllNullToString(rTotal.ResetField.Table,
                                                                               rTotal.ResetField.ActName,
                                                                               myRS.Fields.Item(rTotal.ResetField.Name).Value)
                                         If myReportTotal.ResetFieldVal <> strResetGroupValue Then
+                                            myReportTotal.ResetFieldVal = strResetGroupValue
                                             myReportTotal.List.Clear()
                                         End If
                                     Case "Change Of Group"
                                         i = 0
                                         bChange = False
                                         ' Group fields are compared one by one against the values
-                                        ' kept from earlier records. The first difference stores
-                                        ' the new value, clears the list and ends the loop, so the
-                                        ' group fields after it keep their old stored values for
-                                        ' now.
+                                        ' kept from earlier records. Every field that differs
+                                        ' stores its new value and clears the list.
                                         Do While i <= myReportTotal.arrResetGroupVals.Count - 1 And _
-                                                Not bChange And _
                                                 i < CType(myReport.Bands(rTotal.ResetGroup), _
                                                     DevExpress.XtraReports.UI.GroupHeaderBand).GroupFields.Count
                                             Dim fName As String = CType(myReport.Bands(rTotal.ResetGroup), _
@@ -623,6 +626,8 @@ Partial Public Class frmReports2
             ' Any error ends the reading. Rows already added stay in the report tables, and only a
             ' general message is shown.
             cMsgBoxOK("OK", "There was an error reading the report.", "Error", False, False)
+        Finally
+            If myRS IsNot Nothing AndAlso myRS.State <> ObjectStateEnum.adStateClosed Then myRS.Close()
         End Try
     End Sub
 
