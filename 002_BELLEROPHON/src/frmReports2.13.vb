@@ -117,7 +117,7 @@ Partial Public Class frmReports2
 			End If
 
 		Catch ex As Exception
-			If ex.Message = "Timeout expired" Then
+			If ex.Message.Contains("Timeout expired") Then
 				cMsgBoxOK("OK", "Result data too large. Please refine the Selection criteria.", "Error", False, False)
 				Me.designPanel.SelectedTabIndex = 0
 			Else
@@ -142,7 +142,7 @@ Partial Public Class frmReports2
 
 		While iCount <= sEquation.Length And EquateString
 
-			If Mid(sEquation, iCount, 1) = "A" Or Mid(sEquation, iCount, 1) = "O" Then
+			If Mid(sEquation, iCount, 2) = "Or" Or Mid(sEquation, iCount, 3) = "And" Then
 			ElseIf Mid(sEquation, iCount, 1) = "=" Or Mid(sEquation, iCount, 1) = ">" Or Mid(sEquation, iCount, 1) = "<" Then
 				sEqua = sEqua & Mid(sEquation, iCount, 1)
 			ElseIf sEqua = "" Then
@@ -170,6 +170,7 @@ Partial Public Class frmReports2
 						EquateString = (sFirst <> sSecond)
 				End Select
 				If Mid(sEquation, iCount, 2) = "Or" Then
+					If EquateString Then Exit Function
 					EquateString = True
 					iCount += 1
 				End If
@@ -217,7 +218,7 @@ Partial Public Class frmReports2
 				Next
 				CalcTotal = myArray.Count.ToString
 			Case "Sum", "Average"
-				Dim Value As Long
+				Dim Value As Double
 				Value = 0
 				For iCount = 0 To L.Count - 1
 					Value += L(iCount)
@@ -251,7 +252,9 @@ Partial Public Class frmReports2
 				Next
 				CalcTotal = Value.ToString
 			Case "Median"
-				If L.Count Mod 2 = 0 Then
+				If L.Count = 0 Then
+					CalcTotal = ""
+				ElseIf L.Count Mod 2 = 0 Then
 					CalcTotal = ((L(System.Math.Floor(((L.Count - 1) / 2))) + L(System.Math.Ceiling(((L.Count - 1) / 2)))) / 2).ToString
 				Else
 					CalcTotal = L((L.Count - 1) / 2).ToString
@@ -287,11 +290,22 @@ Partial Public Class frmReports2
 
 #Region "Formula Handling"
 
+	Private oEditFormulaID As Object = Nothing
+
 	Private Sub bttnSaveSelection_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bttnSaveSelection.Click
 		Dim tempRow, tempRow2 As DataRow
 
 		Try
 			If Me.lookupFieldSubject.Text <> "" And Me.comboOperation.Text <> "" And Me.listOp.Items.Count > 0 Then
+				If oEditFormulaID IsNot Nothing Then
+					For iAloop = mySelectTable.Rows.Count - 1 To 0 Step -1
+						If mySelectTable.Rows(iAloop).Item("Formula ID") = oEditFormulaID Then mySelectTable.Rows.RemoveAt(iAloop)
+					Next
+					For iAloop = myConstraintFieldTable.Rows.Count - 1 To 0 Step -1
+						If myConstraintFieldTable.Rows(iAloop).Item("Formula ID") = oEditFormulaID Then myConstraintFieldTable.Rows.RemoveAt(iAloop)
+					Next
+					oEditFormulaID = Nothing
+				End If
 				For iAloop = 0 To listOp.Items.Count - 1
 					tempRow = mySelectTable.NewRow
 					tempRow.Item("Subject Field") = Me.lookupFieldSubject.Text
@@ -385,12 +399,14 @@ Partial Public Class frmReports2
 		Me.comboOperation.SelectedText = ""
 		Me.listOp.Items.Clear()
 		Me.bttnAddOp.Text = ""
+		oEditFormulaID = Nothing
 	End Sub
 
 	Private Sub bttnEditSelection_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bttnEditSelection.Click
 		Dim bFound As Boolean
 		Try
 			If Me.gridviewSelection.FocusedRowHandle >= 0 Then
+				oEditFormulaID = Me.gridviewSelection.GetDataRow(Me.gridviewSelection.FocusedRowHandle).Item("Formula ID")
 				Me.pnlFormulaEdit.Visible = True
 				Me.pnlSelectionView.Visible = False
 				Me.lookupFieldSubject.SelectedText = Me.gridviewSelection.GetDataRow(Me.gridviewSelection.FocusedRowHandle).Item("Field")
@@ -434,6 +450,7 @@ Partial Public Class frmReports2
 	End Sub
 
 	Private Sub bttnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bttnCancel.Click
+		oEditFormulaID = Nothing
 		Me.listOp.Items.Clear()
 		Me.bttnAddOp.Text = ""
 		Me.lookupFieldSubject.SelectedText = ""
