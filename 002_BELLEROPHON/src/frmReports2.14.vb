@@ -111,7 +111,7 @@ Partial Public Class frmReports2
                         nTotal.iFieldID = CLng(myFieldTable.Rows(lookupTotal.ItemIndex).Item("SYSREPORTFIELDS"))
                         nColumn.ColumnName = "#" & nTotal.FrField & " " & nTotal.Type
                         nColumn.Caption = "#" & nTotal.FrField & " " & nTotal.Type
-                        comboCalcTotal.Properties.Items.Add(nTotal.Type & "(" & nTotal.FrField & ")")
+                        strTotal = nTotal.Type & "(" & nTotal.FrField & ")"
                     Else
                         myTempRow.Item("Value Type") = "Formula"
                         myTempRow.Item("Value ID") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
@@ -123,7 +123,7 @@ Partial Public Class frmReports2
                             nTotal.FormulaName = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Statement.StatementName
                         End If
                         nTotal.iFormulaID = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
-                        comboCalcTotal.Properties.Items.Add(nTotal.Type & "(" & nTotal.FormulaName & ")")
+                        strTotal = nTotal.Type & "(" & nTotal.FormulaName & ")"
                     End If
 
                     nTotal.EvalType = comboTotEvalType.Text
@@ -158,9 +158,8 @@ Partial Public Class frmReports2
                             nTotal.ResetGroup = comboGroupTotReset.Text
                             nTotal.ResetFormula = 0
                         Case "Formula"
-                            ' The add path puts the reset formula in arrTempFormulae, not in
-                            ' arrFormulae.
-                            arrTempFormulae.Add(myTempResetFormula)
+                            ' The reset formula is registered the same way as the eval formula.
+                            AddFormula(myTempResetFormula)
                             nTotal.ResetFormula = myTempResetFormula.ID
                         Case "Never"
                             nTotal.ResetFormula = 0
@@ -172,6 +171,7 @@ Partial Public Class frmReports2
                     ' Columns.Add throws if another column already has this name. The catch then
                     ' reports the error.
                     myReportTotals.Columns.Add(nColumn)
+                    comboCalcTotal.Properties.Items.Add(strTotal)
                     ' A new total starts at a value of 0 with empty value and group lists.
                     nTotalReport = New ReportTotal
                     nTotalReport.Value = 0
@@ -288,11 +288,11 @@ Partial Public Class frmReports2
                             ' previous reset formula.
                             If myTempResetFormula.ID <> 0 Then
                                 iAloop = 0
-                                ' This is the same removal pass as the eval branch. It matches on
-                                ' both the reset and the eval formula ID of the total.
+                                ' This is the same removal pass as the eval branch, but it matches
+                                ' only the reset formula ID of the total.
                                 Do While iAloop < arrFormulae.Count
                                     If Not CType(arrFormulae(iAloop), DocFormula).Visible Then
-                                        If CType(arrFormulae(iAloop), DocFormula).ID = nTotal.ResetFormula Or CType(arrFormulae(iAloop), DocFormula).ID = nTotal.EvalFormula Then
+                                        If CType(arrFormulae(iAloop), DocFormula).ID = nTotal.ResetFormula Then
                                             If CType(arrFormulae(iAloop), DocFormula).Formula.FormulaName IsNot Nothing Then
                                                 RemoveFormulaColumn(CType(arrFormulae(iAloop), DocFormula).Formula.FormulaName)
                                             Else
