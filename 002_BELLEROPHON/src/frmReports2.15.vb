@@ -38,11 +38,11 @@ Partial Public Class frmReports2
                         If Not myFormula.Formula.FormulaName Is Nothing Then
                             For iOp = 0 To myFormula.Formula.Operations.Count - 1
                                 Dim myOp As Operation = myFormula.Formula.Operations(iOp)
-                                If Not myOp.Total.FormulaName Is Nothing Then
+                                If Not myOp.Total.FormulaName Is Nothing Or myOp.Total.iFieldID <> 0 Then
                                     ' A use matches only when both the name and the type match, so
                                     ' a total with the same name but another type stays in the
                                     ' formula.
-                                    If myOp.Total.FormulaName = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myOp.Total.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
+                                    If If(myOp.Total.iFieldID <> 0, myOp.Total.FrField, myOp.Total.FormulaName) = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myOp.Total.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
                                         ' The removed total becomes an empty total with number
                                         ' "0", so the formula still has a value in that position.
                                         myOp.Total = New RunningTotal
@@ -58,8 +58,8 @@ Partial Public Class frmReports2
                                 End If
                             Next
                         Else
-                            If Not myFormula.Statement.sElse.ifTotal.FormulaName Is Nothing Then
-                                If myFormula.Statement.sElse.ifTotal.FormulaName = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myFormula.Statement.sElse.ifTotal.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
+                            If Not myFormula.Statement.sElse.ifTotal.FormulaName Is Nothing Or myFormula.Statement.sElse.ifTotal.iFieldID <> 0 Then
+                                If If(myFormula.Statement.sElse.ifTotal.iFieldID <> 0, myFormula.Statement.sElse.ifTotal.FrField, myFormula.Statement.sElse.ifTotal.FormulaName) = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myFormula.Statement.sElse.ifTotal.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
                                     myFormula.Statement.sElse.ifTotal = New RunningTotal
                                     myFormula.Statement.sElse.ifValue = "0"
 
@@ -71,8 +71,8 @@ Partial Public Class frmReports2
 
                             For iOp = 0 To myFormula.Statement.Conditions.Count - 1
                                 Dim myCond As Formula = myFormula.Statement.Conditions(iOp)
-                                If Not myCond.sThen.ifTotal.FormulaName Is Nothing Then
-                                    If myCond.sThen.ifTotal.FormulaName = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myCond.sThen.ifTotal.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
+                                If Not myCond.sThen.ifTotal.FormulaName Is Nothing Or myCond.sThen.ifTotal.iFieldID <> 0 Then
+                                    If If(myCond.sThen.ifTotal.iFieldID <> 0, myCond.sThen.ifTotal.FrField, myCond.sThen.ifTotal.FormulaName) = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myCond.sThen.ifTotal.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
                                         myCond.sThen.ifTotal = New RunningTotal
                                         myCond.sThen.ifValue = "0"
                                         blnCleanedUpFormula = True
@@ -84,8 +84,8 @@ Partial Public Class frmReports2
 
                                 For iCond = 0 To myCond.Operations.Count - 1
                                     Dim myOp As Operation = myCond.Operations(iCond)
-                                    If Not myOp.Total.FormulaName Is Nothing Then
-                                        If myOp.Total.FormulaName = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myOp.Total.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
+                                    If Not myOp.Total.FormulaName Is Nothing Or myOp.Total.iFieldID <> 0 Then
+                                        If If(myOp.Total.iFieldID <> 0, myOp.Total.FrField, myOp.Total.FormulaName) = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Value Name") And myOp.Total.Type = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)("Type") Then
                                             myOp.Total = New RunningTotal
                                             myOp.Number = "0"
                                             myCond.Operations(iCond) = myOp
@@ -350,7 +350,7 @@ Partial Public Class frmReports2
             myTempFormula.topFormula = myParentFormula.ID
             Dim myDR As DataRow = myFormulaTable.NewRow
             If Not myTempFormula.Formula.FormulaName Is Nothing Then
-                myDR("Formula") = newFormula.FormulaName
+                myDR("Formula") = myTempFormula.Formula.FormulaName
                 myDR("Type") = "Calculated"
                 myDR("ID") = myTempFormula.ID
 
