@@ -34,7 +34,7 @@ Partial Public Class frmReports2
             Else
                 For iAloop = 0 To newStatement.Conditions.Count - 1
                     myFormula = newStatement.Conditions(iAloop)
-                    blnValid = CheckFormula(myFormula)
+                    blnValid = CheckFormula(myFormula) And (iAloop = 0 Or blnValid)
                     'refresh values in the statements collection
                     newStatement.Conditions(iAloop) = myFormula
                 Next
@@ -68,7 +68,7 @@ Partial Public Class frmReports2
                 Else
                     'statements
                     For anIf = 0 To myDFormula.Statement.Conditions.Count - 1
-                        blnValid = CheckFormula(myDFormula.Statement.Conditions(anIf))
+                        blnValid = CheckFormula(myDFormula.Statement.Conditions(anIf)) And blnValid
                     Next
                 End If
                 iAloop += 1
@@ -270,6 +270,7 @@ Partial Public Class frmReports2
                             myStaticReport = New StaticValue
                             myStaticReport.ID = myStaticTable.Rows(comboElseValue.SelectedIndex)("SYSREPORTSTATIC")
                             myStaticReport.Name = myStaticTable.Rows(comboElseValue.SelectedIndex)("sNAME")
+                            myThen.ifStatic = myStaticReport
                         Case "Formula"
                             If myIf.blnStatementElseMod = True Then
                                 'update the modified status
@@ -298,6 +299,8 @@ Partial Public Class frmReports2
                                     End If
                                 Loop
                                 myThen.ifFormula = myIf.sElse.iTempFormula
+                            Else
+                                myThen.ifFormula = myIf.sElse.ifFormula
                             End If
                     End Select
                     ' The ELSE is replaced as a whole, so only the fields set in the chosen case
@@ -541,6 +544,7 @@ Partial Public Class frmReports2
         Else
             Try
                 mySolve = CInt(CheckStatement(sFormula))
+                If mySolve = 0 Then CheckFormula = False
             Catch ex As Exception
                 CheckFormula = False
             End Try
@@ -569,6 +573,11 @@ Partial Public Class frmReports2
             Mid(Statement, ii, 1) = "<=" Or _
             Mid(Statement, ii, 3) = ">=" Or _
             Mid(Statement, ii, 3) = "<>" Then
+                If Mid(Statement, ii, 3) = "And" Then
+                    ii += 2
+                ElseIf Mid(Statement, ii, 2) = "Or" Then
+                    ii += 1
+                End If
                 If sTemp <> "" Then
                     'solve and exit
                     Try
@@ -583,6 +592,13 @@ Partial Public Class frmReports2
             End If
             ii += 1
         Loop
+        If sTemp <> "" And CheckStatement = True Then
+            Try
+                SolveStringBrackets(sTemp)
+            Catch ex As Exception
+                CheckStatement = False
+            End Try
+        End If
     End Function
 
 #End Region
