@@ -406,9 +406,7 @@ Partial Public Class frmReports2
                 If Not temp.m Is Nothing Then
                     If blnPoint = True Then
                         Dim dbl As Double
-                        dbl = temp.Number.ToString + "." + sender.text
-
-                        temp.Number = dbl.ToString
+                        temp.Number = temp.Number.ToString + "." + sender.text
 
                         Me.txtCalc.Text = Mid(Me.txtCalc.Text, 1, Me.txtCalc.Text.Length - 1) & sender.text.ToString
                         ' The decimal point flag applies to one digit only, then returns to
@@ -416,8 +414,14 @@ Partial Public Class frmReports2
                         blnPoint = False
                     Else
                         Dim dbl As Double
-                        dbl = temp.Number + sender.text
-                        temp.Number = dbl.ToString
+                        ' A number that already has its point takes the digit as text, so a
+                        ' trailing zero such as the one in "1.20" stays.
+                        If InStr(temp.Number, ".") > 0 Then
+                            temp.Number = temp.Number + sender.text
+                        Else
+                            dbl = temp.Number + sender.text
+                            temp.Number = dbl.ToString
+                        End If
                         Me.txtCalc.Text = Me.txtCalc.Text + sender.text
                     End If
                     newFormula.Operations(newFormula.Operations.Count - 1) = temp
@@ -427,14 +431,17 @@ Partial Public Class frmReports2
 
                     If blnPoint = True Then
                         Dim dbl As Double
-                        dbl = temp.Number + "." + sender.text
-                        temp.Number = dbl.ToString
+                        temp.Number = temp.Number.ToString + "." + sender.text
                         Me.txtCalc.Text = Mid(Me.txtCalc.Text, 1, Me.txtCalc.Text.Length - 1) + sender.text
                         blnPoint = False
                     Else
                         Dim dbl As Double
-                        dbl = temp.Number + sender.text
-                        temp.Number = dbl.ToString
+                        If InStr(temp.Number, ".") > 0 Then
+                            temp.Number = temp.Number + sender.text
+                        Else
+                            dbl = temp.Number + sender.text
+                            temp.Number = dbl.ToString
+                        End If
                         Me.txtCalc.Text = Me.txtCalc.Text + sender.text
                     End If
                     newFormula.Operations(newFormula.Operations.Count - 1) = temp
