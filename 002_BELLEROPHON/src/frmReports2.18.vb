@@ -56,18 +56,18 @@ Partial Public Class frmReports2
     End Sub
 
     ''' <summary>
-    ''' Clears a decimal point left pending by bttnPoint_Click. It drops the last character of
-    ''' txtCalc.Text and the last two characters of the last operation's Number, then resets
+    ''' Clears a decimal point left pending by bttnPoint_Click. It drops the ".0" placeholder at the
+    ''' end of txtCalc.Text and, when that Number holds a ".", its last two characters, then resets
     ''' blnPoint so this runs at most once per point. Because it trims from the end of the text, it
     ''' must be called before the next token's text is appended.
     ''' </summary>
     Private Sub CheckPoint()
         'Check if there is an x.y and change it to x.0 (So that VB doesn't complain)
         If blnPoint = True Then
-            txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 1)
+            txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - 2)
 
             Dim myop As Operation = newFormula.Operations(newFormula.Operations.Count - 1)
-            If myop.Number <> Nothing Then
+            If myop.Number <> Nothing AndAlso myop.Number.ToString.Contains(".") Then
                 Dim n As Double
                 n = Mid(myop.Number.ToString, 1, myop.Number.ToString.Length - 2)
                 myop.Number = n.ToString
