@@ -91,10 +91,17 @@ Partial Public Class frmReports2
                         ' is rebuilt below.
                         myFormula = arrFormulaeView(comboThenValue.SelectedIndex)
                         myifThen.ifFormula = myFormula.ID
+                    Case "Static Value"
+                        Dim myStatic As New StaticValue
+                        myStatic.ID = myStaticTable.Rows(comboThenValue.SelectedIndex)("SYSREPORTSTATIC")
+                        myStatic.Name = myStaticTable.Rows(comboThenValue.SelectedIndex)("sNAME")
+                        myifThen.ifStatic = myStatic
+                        newFormula.sText = newFormula.sText & myStatic.Name
                     Case "Formula"
                         ' This ID must be copied before sThen is replaced by myifThen further
                         ' down, or the nested formula would be lost.
                         myifThen.iTempFormula = newFormula.sThen.iTempFormula
+                        myifThen.ifFormula = newFormula.sThen.ifFormula
 
                 End Select
 
@@ -167,6 +174,9 @@ Partial Public Class frmReports2
                     End If
                     If newFormula.sThen.ifValue Is Nothing = False Then
                         strFormulaText += newFormula.sThen.ifValue
+                    End If
+                    If newFormula.sThen.ifStatic.ID <> 0 Then
+                        strFormulaText += newFormula.sThen.ifStatic.Name
                     End If
                     newFormula.sText = strFormulaText
                     ' FocusedRowHandle is used as the row index of myFormulaDetailTable, so the
