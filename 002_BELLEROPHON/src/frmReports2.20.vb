@@ -29,7 +29,7 @@ Partial Public Class frmReports2
             Dim rsFormula As New Recordset
             Dim blnRemovedFromArray As Boolean
             blnRemovedFromArray = False
-            For iAloop = 0 To arrReportTotals.Count - 1
+            For iAloop = arrReportTotals.Count - 1 To 0 Step -1
                 Dim mTotal As ReportTotal = arrReportTotals(iAloop)
                 With mTotal.rTotal
                     ' A total with iFormulaID 0 is tied to no formula and is skipped.
@@ -105,13 +105,14 @@ Partial Public Class frmReports2
                                 End If
                                 arrFormulae(iFormulaCount) = myFormula
                             Next
-                            ' Item text is FormulaName, a space and Type, e.g. "Qty" and "Sum"
-                            ' give "Qty Sum". It has to match the text the item was added with.
-                            comboCalcTotal.Properties.Items.Remove(.FormulaName + " " + .Type)
+                            ' Item text is Type and FormulaName in brackets, e.g. "Qty" and "Sum"
+                            ' give "Sum(Qty)". It has to match the text the item was added with.
+                            comboCalcTotal.Properties.Items.Remove(.Type + "(" + .FormulaName + ")")
                             myReportTotals.Columns.Remove("#" + GetTotalColumnName(mTotal.rTotal))
                             ' Row iAloop assumes that myTotalTable rows line up one-to-one with
                             ' arrReportTotals.
                             myTotalTable.Rows.RemoveAt(iAloop)
+                            arrReportTotals.RemoveAt(iAloop)
                         End If
                     End If
                 End With
@@ -160,6 +161,7 @@ Partial Public Class frmReports2
                                     If amFormula.sThen.ifFormula = myFormula.ID Then
                                         amFormula.sThen.ifFormula = Nothing
                                         amFormula.sThen.ifValue = "0"
+                                        blnRemovedFromArray = True
                                     End If
                                     For iReportLoopCount = 0 To amFormula.Operations.Count - 1
                                         Dim amOp As Operation = amFormula.Operations.Item(iReportLoopCount)
@@ -334,16 +336,19 @@ Partial Public Class frmReports2
                         iFO = 0
                         While iFO < arrFormulaeView.Count And blnFound = False
                             Dim mySearch As DocFormula = arrFormulaeView(iFO)
-                            If mySearch.ID = iFormulaID Then
+                            If mySearch.ID = myFormula.ID Then
                                 blnFound = True
                                 comboCalcFormulae.Properties.Items.RemoveAt(iFO)
                                 myFormulaViewTable.Rows.RemoveAt(iFO)
+                                arrFormulaeView.RemoveAt(iFO)
                             End If
                             iFO = iFO + 1
                         End While
                         ' Each level removes its formula from the lists before recursing, so the
                         ' lists shrink and a reference cycle cannot recurse forever.
                         RemoveChildFormulae(myFormula.ID)
+                        ' Removals shift the rows, so the scan starts again from the first row.
+                        iFC = -1
                     End If
                 End If
             End If
