@@ -38,12 +38,12 @@ Partial Public Class frmReports2
             newBand = e.Component
 
 
-                If e.Member Is newBand.Name Then
+                If e.Member IsNot Nothing AndAlso e.Member.Name = "Name" Then
                     ''cycle through reporttotals and change groups
                     For iAloop = 0 To arrReportTotals.Count - 1
                         rtTotal = arrReportTotals(iAloop)
 
-                        If rtTotal.rTotal.EvalType = "Change of Group" Then
+                        If rtTotal.rTotal.EvalType = "Change Of Group" Then
                             ' Only totals pointing at the old name are retargeted. Others keep
                             ' their group.
                             If rtTotal.rTotal.EvalGroup = e.OldValue Then
@@ -51,7 +51,7 @@ Partial Public Class frmReports2
                             End If
 
                         End If
-                        If rtTotal.rTotal.ResetType = "Change of Group" Then
+                        If rtTotal.rTotal.ResetType = "Change Of Group" Then
                             If rtTotal.rTotal.ResetGroup = e.OldValue Then
                                 rtTotal.rTotal.ResetGroup = e.NewValue
                             End If
@@ -132,8 +132,9 @@ Partial Public Class frmReports2
 
                 'reset the reset group values array
                 rtTotal.arrResetGroupVals.Clear()
+                rtTotal.arrEvalGroupVals.Clear()
 
-                If rTot.EvalType = "Change OF Group" Then
+                If rTot.EvalType = "Change Of Group" Then
                     If comboGroupTotEval.Properties.Items.Contains(rTot.EvalGroup) = False Then
                         'No eval group exists any more so set to default
                         rTot.EvalType = "For Each Record"
@@ -166,6 +167,7 @@ Partial Public Class frmReports2
 
                 ' The item is stored back into the list. If ReportTotal is a value type, the
                 ' changes above would otherwise stay on the local copy.
+                rtTotal.rTotal = rTot
                 arrReportTotals(iAloop) = rtTotal
             Next
             ' Set only when the whole pass completes without an error.
@@ -192,13 +194,13 @@ Partial Public Class frmReports2
             For iAloop = 0 To arrReportTotals.Count - 1
                 rtTotal = arrReportTotals(iAloop)
 
-                If rtTotal.rTotal.EvalType = "Change of Group" Then
+                If rtTotal.rTotal.EvalType = "Change Of Group" Then
                     If rtTotal.rTotal.EvalGroup = rootBand.Name Then
                         rtTotal.rTotal.EvalType = "For Each Record"
                         rtTotal.rTotal.EvalGroup = Nothing
                     End If
                 End If
-                If rtTotal.rTotal.ResetType = "Change of Group" Then
+                If rtTotal.rTotal.ResetType = "Change Of Group" Then
                     If rtTotal.rTotal.ResetGroup = rootBand.Name Then
                         ' Reset falls back to "Never", unlike evaluation, so the total keeps
                         ' accumulating instead of resetting on a group that no longer exists.
@@ -458,6 +460,10 @@ Partial Public Class frmReports2
                 Loop
             Catch exeErr
             End Try
+            If arrFormulae.Count = checkForm2 Then
+                arrTempForm.AddRange(arrFormulae)
+                Exit Do
+            End If
         Loop
         ' arrFormulae now refers to the ordered list.
         arrFormulae = arrTempForm
@@ -533,7 +539,7 @@ Partial Public Class frmReports2
                         iCondCount = iCondCount + 1
                     Loop
                 End If
-                If this.EvalFormula <> 0 Then
+                If this.EvalFormula <> 0 And bNew Then
                     iCondCount = 0
                     bNew = False
                     Do While iCondCount < arrTotForm.Count And bNew = False
@@ -545,7 +551,7 @@ Partial Public Class frmReports2
                     Loop
                 End If
 
-                If this.ResetFormula <> 0 Then
+                If this.ResetFormula <> 0 And bNew Then
                     iCondCount = 0
                     bNew = False
                     Do While iCondCount < arrTotForm.Count And bNew = False
