@@ -70,6 +70,9 @@ Partial Public Class frmReports2
     Private Sub designPanel_Invalidated(ByVal sender As Object, ByVal e As InvalidateEventArgs) Handles designPanel.Invalidated
 
     End Sub
+    Private Sub ReleaseFilterControlProperties(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler DevExpress.XtraReports.UI.XtraReport.FilterControlProperties, New FilterControlPropertiesEventHandler(AddressOf OnFilterControlProperties)
+    End Sub
     Private Sub designPanel_Layout(ByVal sender As Object, ByVal e As LayoutEventArgs) Handles designPanel.Layout
 
     End Sub
@@ -85,6 +88,7 @@ Partial Public Class frmReports2
 
                 ' FilterControlProperties is a Shared event, so the filter applies to every
                 ' XtraReport shown in a property grid, not just this one.
+                RemoveHandler DevExpress.XtraReports.UI.XtraReport.FilterControlProperties, New FilterControlPropertiesEventHandler(AddressOf OnFilterControlProperties)
                 AddHandler DevExpress.XtraReports.UI.XtraReport.FilterControlProperties, New FilterControlPropertiesEventHandler(AddressOf OnFilterControlProperties)
 
                 ' A Tag without a comma gets "-1," prepended, so the Tag is always "id,name". For
