@@ -72,7 +72,7 @@ Partial Public Class frmReports2
                 End If
 
                 Select Case myRunTot.EvalType
-                    Case "Change OF Field"
+                    Case "Change Of Field"
                         myExecString = "UPDATE agREPORTTOTALS SET sEVALFIELDNAME='" & s3GBCode.CheckString(myRunTot.EvalField.ActName) & "', sEVALFIELDFRNAME='" & s3GBCode.CheckString(myRunTot.EvalField.Name) & "', sEVALFIELDTABLE='" & s3GBCode.CheckString(myRunTot.EvalField.Table) & "' WHERE SYSREPORTTOTALS=" & iSYSTotalID.ToString
 
                         myExec.CommandText = myExecString
