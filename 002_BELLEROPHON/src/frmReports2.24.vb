@@ -82,7 +82,7 @@ Partial Public Class frmReports2
                 ExecCommand(myExecString)
             End If
             If myop.Number <> Nothing Then
-                myExecString = "UPDATE agREPORTOPERATIONS SET iNUMBER=" & CDec(myop.Number).ToString & " WHERE SYSREPORTOPERATIONS=" & lRecID.ToString
+                myExecString = "UPDATE agREPORTOPERATIONS SET iNUMBER=" & CDec(myop.Number).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SYSREPORTOPERATIONS=" & lRecID.ToString
                 ExecCommand(myExecString)
             End If
             If myop.Text <> Nothing Then
