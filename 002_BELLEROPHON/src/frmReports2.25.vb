@@ -265,6 +265,11 @@ Partial Public Class frmReports2
             cMsgBoxOK("OK", "There was an error opening the report's running totals and formulae", "Error", False, False)
         Finally
             blnOpenTotalsAndFormulae = False
+            If Not rsTotals Is Nothing Then
+                If (rsTotals.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                    rsTotals.Close()
+                End If
+            End If
         End Try
 
 
