@@ -48,10 +48,9 @@ Partial Public Class frmReports2
                 myExecString = "SELECT sFILENAME FROM agREPORTS WHERE SYSREPORTS=" & idID.ToString
                 myExec.CommandText = myExecString
                 myExec.Connection = myDad.myOleConnection
-                sFileName = myExec.ExecuteScalar
-                ' Nothing means no report row was found, and the file name then falls back to an
-                ' empty string.
-                If sFileName Is Nothing Then sFileName = ""
+                ' Nothing (no report row found) and a null name both fall back to an empty
+                ' string.
+                sFileName = s3GBCode.FixNull(If(myExec.ExecuteScalar, ""))
                 '''''''''''''''''''''''''''''''''''''''''
                 '' Get sub report parameters
                 ''
@@ -351,7 +350,7 @@ Partial Public Class frmReports2
                         myExecString = "SELECT sNAME FROM agREPORTSTATIC WHERE SYSREPORTSTATIC=" & rsTemp.Fields("iSTATIC").Value.ToString
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        myStaticValue.Name = CStr(myExec.ExecuteScalar)
+                        myStaticValue.Name = s3GBCode.FixNull(If(myExec.ExecuteScalar, ""))
                         ifOperate.opStaticValue = myStaticValue
                     End If
                     myOpArray.Add(ifOperate)
@@ -361,6 +360,8 @@ Partial Public Class frmReports2
             rsTemp.Close()
         Catch ex As Exception
 
+        Finally
+            If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
         End Try
 
         ' The list holds only the operations read before any error.
