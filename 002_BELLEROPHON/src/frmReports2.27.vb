@@ -516,6 +516,12 @@ Partial Public Class frmReports2
             If iCount >= 0 Then
                 Dim myParamRow As DataRow
                 myParamRow = gridViewParamFields.GetDataRow(iCount)
+                For Each myExistingRow As DataRow In myReportParamTable.Rows
+                    If myExistingRow.Item("sACTFIELDNAME").ToString = myParamRow.Item("Act Field").ToString AndAlso _
+                       myExistingRow.Item("sFIELDTABLE").ToString = myParamRow.Item("Table").ToString Then
+                        blnParamDuplicate = True
+                    End If
+                Next
                 If blnParamDuplicate = False Then
                     Dim myRow As DataRow = myReportParamTable.NewRow
                     ' The grid columns "Act Field", "Field" and "Table" map to sACTFIELDNAME,
