@@ -442,10 +442,8 @@ Partial Public Class frmReports2
                                 myNewForm.newFormula = Nothing
                                 myNewForm.newFormula.Operations = New ArrayList
                                 myNewForm.newStatement = tempDocFormula.Statement
-                                myNewForm.newStatement.Conditions = New ArrayList
+                                If myNewForm.newStatement.Conditions Is Nothing Then myNewForm.newStatement.Conditions = New ArrayList
                             End If
-                            tempDocFormula.Statement = newStatement
-                            tempDocFormula.Formula = newFormula
                             myNewForm.myDocFormula = tempDocFormula
                             blnFound = True
                         End If
@@ -462,10 +460,8 @@ Partial Public Class frmReports2
                                 myNewForm.newFormula = Nothing
                                 myNewForm.newFormula.Operations = New ArrayList
                                 myNewForm.newStatement = tempDocFormula.Statement
-                                myNewForm.newStatement.Conditions = New ArrayList
+                                If myNewForm.newStatement.Conditions Is Nothing Then myNewForm.newStatement.Conditions = New ArrayList
                             End If
-                            tempDocFormula.Statement = newStatement
-                            tempDocFormula.Formula = newFormula
                             myNewForm.myDocFormula = tempDocFormula
                             blnFound = True
                         End If
@@ -600,23 +596,24 @@ Partial Public Class frmReports2
     Private Sub bttnRemoveReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnRemoveReport.Click
         ' A negative handle means no data row is focused, so nothing is removed.
         If gridviewReportsMaint.FocusedRowHandle >= 0 Then
+            Dim myFocusedRow As DataRow = gridviewReportsMaint.GetDataRow(gridviewReportsMaint.FocusedRowHandle)
             If Not designPanel.Report Is Nothing Then
                 ' The first comma-separated part of the report Tag is compared with SYSREPORTS.
                 ' This blocks removal of the report that is open in the designer.
-                If Not Split(designPanel.Report.Tag, ",")(0).ToString = myReportMaintTable.Rows(gridviewReportsMaint.FocusedRowHandle).Item("SYSREPORTS").ToString Then
+                If Not Split(designPanel.Report.Tag, ",")(0).ToString = myFocusedRow.Item("SYSREPORTS").ToString Then
                     If cMsgBox("Yes", "No", "Permamently remove the selected report?", "Remove Report", False, False) = 1 Then
-                        RemoveReport(CLng(myReportMaintTable.Rows(gridviewReportsMaint.FocusedRowHandle).Item("SYSREPORTS")))
-                        ' The grid row handle is used directly as the DataTable row index, so the
-                        ' grid order must match the table order.
-                        myReportMaintTable.Rows.RemoveAt(gridviewReportsMaint.FocusedRowHandle)
+                        RemoveReport(CLng(myFocusedRow.Item("SYSREPORTS")))
+                        ' The DataTable row is taken from the grid row handle, so sorting or
+                        ' filtering the grid does not change which row is removed.
+                        myReportMaintTable.Rows.Remove(myFocusedRow)
                     End If
                 Else
                     cMsgBoxOK("OK", "The selected report is currently being edited and cannot be removed.", "Error", False, False)
                 End If
             Else
                 If cMsgBox("Yes", "No", "Permamently remove the selected report?", "Remove Report", False, False) = 1 Then
-                    RemoveReport(CLng(myReportMaintTable.Rows(gridviewReportsMaint.FocusedRowHandle).Item("SYSREPORTS")))
-                    myReportMaintTable.Rows.RemoveAt(gridviewReportsMaint.FocusedRowHandle)
+                    RemoveReport(CLng(myFocusedRow.Item("SYSREPORTS")))
+                    myReportMaintTable.Rows.Remove(myFocusedRow)
                 End If
             End If
         End If
