@@ -127,16 +127,15 @@ Partial Public Class frmReports2
             If Me.gridviewReportsMaint.FocusedRowHandle >= 0 Then
                 ' Only an exactly empty string is refused, so a name made of spaces passes.
                 If Me.bttnEditRenameReport.Text <> "" Then
-                    ' The focused row handle is used directly as an index into myReportMaintTable,
-                    ' so the grid's row order has to match the table's. Once the grid is sorted or
-                    ' grouped, a handle no longer equals the table index.
-                    myExecString = "UPDATE agREPORTS SET sFILENAME='" & s3GBCode.CheckString(Me.bttnEditRenameReport.Text) & "' WHERE SYSREPORTS=" & myReportMaintTable.Rows(Me.gridviewReportsMaint.FocusedRowHandle).Item("SYSREPORTS").ToString
+                    ' The focused row handle is mapped to its data row through the grid, so the
+                    ' grid's sorting or grouping does not change which report is used.
+                    myExecString = "UPDATE agREPORTS SET sFILENAME='" & s3GBCode.CheckString(Me.bttnEditRenameReport.Text) & "' WHERE SYSREPORTS=" & Me.gridviewReportsMaint.GetDataRow(Me.gridviewReportsMaint.FocusedRowHandle).Item("SYSREPORTS").ToString
                     myExec.Connection = myDad.myOleConnection
                     myExec.CommandText = myExecString
                     myExec.ExecuteNonQuery()
                     ' The local table changes only after the UPDATE succeeds. A failed update
                     ' leaves the grid showing the old name and the typed text in place.
-                    myReportMaintTable.Rows(Me.gridviewReportsMaint.FocusedRowHandle).Item("sFILENAME") = Me.bttnEditRenameReport.Text
+                    Me.gridviewReportsMaint.GetDataRow(Me.gridviewReportsMaint.FocusedRowHandle).Item("sFILENAME") = Me.bttnEditRenameReport.Text
                     Me.bttnEditRenameReport.Text = ""
                 Else
                     s3GBCode.cMsgBoxOK("OK", "Report name cannot be blank.", "Error", False, False)
@@ -188,6 +187,7 @@ Partial Public Class frmReports2
         Dim objOpp As Operation
         Dim newFormula As Formula
         Dim objFormView As DocFormula
+        Dim iRow As Integer = 0
 
 
         ' Runs backwards because matching totals are removed with RemoveAt(i) inside the loop.
@@ -196,11 +196,11 @@ Partial Public Class frmReports2
             objTotals = CType(arrReportTotals.Item(i), ReportTotal)
             objTotal = objTotals.rTotal
             ' Both conditions are always evaluated (And, not AndAlso). Only totals on this field
-            ' whose formula ID is not -1 are removed.
+            ' whose formula ID is not -1 are removed: field totals, whose formula ID is 0.
             If objTotal.iFormulaID <> -1 And objTotal.iFieldID = iFieldID Then
-                ' List items are the formula name, a space and the type, e.g. "Sales Sum" for
-                ' FormulaName "Sales" and Type "Sum". The text must match how the item was added.
-                comboCalcTotal.Properties.Items.Remove(objTotal.FormulaName & " " & objTotal.Type)
+                ' List items are the type and the field name in brackets, e.g. "Sum(Qty)" for
+                ' FrField "Qty" and Type "Sum". The text must match how the item was added.
+                comboCalcTotal.Properties.Items.Remove(objTotal.Type & "(" & objTotal.FrField & ")")
                 ' DataColumnCollection.Remove throws ArgumentException when no column has this
                 ' name. This method has no handler, so the exception reaches the caller and stops
                 ' the cleanup part way.
@@ -214,11 +214,11 @@ Partial Public Class frmReports2
                     If Not objForm.Formula.FormulaName Is Nothing Then
                         For iOp = 0 To objForm.Formula.Operations.Count - 1
                             objOpp = CType(objForm.Formula.Operations.Item(iOp), Operation)
-                            If Not objOpp.Total.FormulaName Is Nothing Then
-                                ' References are matched on the Value Name and Type in the focused
-                                ' row of gridviewTotals, not on objTotal. That row is also the one
-                                ' removed from myTotalTable below.
-                                If objOpp.Total.FormulaName = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Value Name") And objOpp.Total.Type = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Type") Then
+                            If Not objOpp.Total.FrField Is Nothing Then
+                                ' References are matched on the field name (FrField) and Type of
+                                ' objTotal, as a field total has no FormulaName. The row with
+                                ' that Value Name and Type is removed from myTotalTable below.
+                                If objOpp.Total.FrField = objTotal.FrField And objOpp.Total.Type = objTotal.Type Then
                                     objOpp.Total = New RunningTotal()
                                     objOpp.Number = "0"
                                     objForm.Formula.Operations.Item(iOp) = objOpp
@@ -227,8 +227,8 @@ Partial Public Class frmReports2
                             End If
                         Next
                     Else
-                        If Not objForm.Statement.sElse.ifTotal.FormulaName Is Nothing Then
-                            If objForm.Statement.sElse.ifTotal.FormulaName = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Value Name") And objForm.Statement.sElse.ifTotal.Type = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Type") Then
+                        If Not objForm.Statement.sElse.ifTotal.FrField Is Nothing Then
+                            If objForm.Statement.sElse.ifTotal.FrField = objTotal.FrField And objForm.Statement.sElse.ifTotal.Type = objTotal.Type Then
                                 objForm.Statement.sElse.ifTotal = New RunningTotal
                                 objForm.Statement.sElse.ifValue = "0"
                                 blnUpd = True
@@ -236,8 +236,8 @@ Partial Public Class frmReports2
                         End If
                         For iCond = 0 To objForm.Statement.Conditions.Count - 1
                             newFormula = CType(objForm.Statement.Conditions.Item(iCond), Formula)
-                            If Not newFormula.sThen.ifTotal.FormulaName Is Nothing Then
-                                If newFormula.sThen.ifTotal.FormulaName = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Value Name") And newFormula.sThen.ifTotal.Type = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Type") Then
+                            If Not newFormula.sThen.ifTotal.FrField Is Nothing Then
+                                If newFormula.sThen.ifTotal.FrField = objTotal.FrField And newFormula.sThen.ifTotal.Type = objTotal.Type Then
                                     newFormula.sThen.ifTotal = New RunningTotal
                                     newFormula.sThen.ifValue = "0"
                                     blnUpd = True
@@ -245,8 +245,8 @@ Partial Public Class frmReports2
                             End If
                             For iOp = 0 To newFormula.Operations.Count - 1
                                 objOpp = CType(newFormula.Operations.Item(iOp), Operation)
-                                If Not objOpp.Total.FormulaName Is Nothing Then
-                                    If objOpp.Total.FormulaName = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Value Name") And objOpp.Total.Type = myTotalTable.Rows(Me.gridviewTotals.FocusedRowHandle).Item("Type") Then
+                                If Not objOpp.Total.FrField Is Nothing Then
+                                    If objOpp.Total.FrField = objTotal.FrField And objOpp.Total.Type = objTotal.Type Then
                                         objOpp.Total = New RunningTotal()
                                         objOpp.Number = "0"
                                         newFormula.Operations.Item(iOp) = objOpp
@@ -269,7 +269,12 @@ Partial Public Class frmReports2
                     End If
                     arrFormulae.Item(iForm) = objForm
                 Next
-                myTotalTable.Rows.RemoveAt(Me.gridviewTotals.FocusedRowHandle)
+                For iRow = myTotalTable.Rows.Count - 1 To 0 Step -1
+                    If myTotalTable.Rows(iRow).Item("Value Name") = objTotal.FrField And myTotalTable.Rows(iRow).Item("Type") = objTotal.Type Then
+                        myTotalTable.Rows.RemoveAt(iRow)
+                        Exit For
+                    End If
+                Next
                 arrReportTotals.RemoveAt(i)
             End If
         Next
