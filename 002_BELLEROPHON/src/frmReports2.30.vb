@@ -303,6 +303,7 @@ Partial Public Class frmReports2
                     ' The focused row handle is used directly as the DataTable row index, so this
                     ' relies on the grid showing rows in table order. Negative handles are
                     ' excluded by the check above.
+                    comboCalcStatic.Properties.Items.RemoveAt(gridviewStatic.FocusedRowHandle)
                     myStaticTable.Rows.RemoveAt(gridviewStatic.FocusedRowHandle)
                     gridStatic.DataSource = myStaticTable
                 End If
@@ -316,6 +317,7 @@ Partial Public Class frmReports2
         Try
             ' This renames the focused grid row, not the row found by iStaticID, so callers must
             ' pass the ID of the focused row, as both key and button handlers do.
+            comboCalcStatic.Properties.Items(gridviewStatic.FocusedRowHandle) = sNewName
             myStaticTable.Rows(gridviewStatic.FocusedRowHandle).Item("sNAME") = sNewName
             Dim iLoop As Integer = 0
             Dim iOpLoop As Integer = 0
