@@ -359,6 +359,7 @@ ByVal sValue As String)
 
             Do While iXLevel < Xarr.Count And Not bFound
                 myLink2 = Xarr(Xarr.Count - 1 - iXLevel)
+                iYLevel = 0
                 Do While iYLevel < Yarr.Count And Not bFound
                     myLink1 = Yarr(Yarr.Count - 1 - iYLevel)
                     If myLink1.sTable1 = myLink2.sTable2 Or myLink1.sTable2 = myLink2.sTable2 Then
@@ -414,6 +415,7 @@ ByVal sValue As String)
                 iYLevel = 0
                 Do While iXLevel < Xarr.Count And Not bFound
                     myLink2 = Xarr(Xarr.Count - 1 - iXLevel)
+                    iYLevel = 0
                     Do While iYLevel < Yarr.Count And Not bFound
                         myLink1 = Yarr(Yarr.Count - 1 - iYLevel)
                         If myLink1.ID1 = myLink2.ID1 And myLink1.ID2 = myLink2.ID2 Then
