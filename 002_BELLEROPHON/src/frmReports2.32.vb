@@ -158,10 +158,11 @@ Partial Public Class frmReports2
             Dim myDad As frmBellerophon = Nothing
             Dim myMum As frmReports2 = Nothing
 
-            mySubRepEdit = CType(CType(context.Instance, mySubreport).ReportSource, mySubRepSource)
+            mySubRepEdit = TryCast(objValue, mySubRepSource)
 
             If TypeOf context.Instance Is mySubreport Then
                 Dim s As mySubreport = CType(context.Instance, mySubreport)
+                mySubRepEdit = CType(s.ReportSource, mySubRepSource)
                 myDad = s.myMain
                 myMum = s.myMum
             End If
