@@ -21,6 +21,7 @@ Partial Public Class frmReports2
     Public Sub SaveReport()
         'Check whether we are about to smash an existing report
         If blnExistingReport = True Then
+            Try
             If blnSaving = True Then
                 'save the parameters collection
                 For iAloop = 0 To myReportParamTable.Rows.Count - 1 Step 1
@@ -88,7 +89,7 @@ Partial Public Class frmReports2
                 designPanel.Report.DataSource = Nothing
 
                 designPanel.Report.SaveLayout(strFullFileName)
-                PutFileIntoDB("iREPORT", "agREPORTS", "sFILENAME='" & myFileParts(1) & "'", strFullFileName, myDad)
+                PutFileIntoDB("iREPORT", "agREPORTS", "sFILENAME='" & CheckString(myFileParts(1)) & "'", strFullFileName, myDad)
 
                 myExecString = "UPDATE agREPORTS SET iMODIFIEDBY=" & Me.GetStaffID.ToString & ", dLASTMODIFIED='" & Format(Now(), cnstDTBINFORMAT & " HH:mm:ss") & _
                 "',  sSELECT='" & CheckString(mySelectString) & "', sFROM='" & CheckString(myFromString) & "', sORDER='" & CheckString(myOrderString) & _
@@ -165,9 +166,6 @@ Partial Public Class frmReports2
                 cMsgBoxOK("OK", "There was an error saving the report", "Error", False, False)
 
             End If
-
-
-            Try
 
 
             Catch ex As Exception
