@@ -3,6 +3,9 @@ Imports DevExpress.XtraReports.UserDesigner
 Partial Public Class frmReports2
     Inherits System.Windows.Forms.Form
 
+    Private blnSelectionLoadFailed As Boolean
+    Private blnSelectionSaveFailed As Boolean
+
 #Region "Report Designer"
     Private Sub BuildTables()
         Dim NewColumn As DataColumn
@@ -252,13 +255,14 @@ Partial Public Class frmReports2
     End Sub
     'Open a formula for editing
     Private Sub OpenReportSelection()
-        Dim myRecord As ADODB.Recordset
-        Dim myRecordDetail As ADODB.Recordset
+        Dim myRecord As ADODB.Recordset = Nothing
+        Dim myRecordDetail As ADODB.Recordset = Nothing
         Dim sDetailSQL As String
         Dim myRow As DataRow
         Dim mySelectionRow As DataRow
 
         Try
+            blnSelectionLoadFailed = False
             ' Formula IDs restart at 1 on every open. They only pair each field row with its
             ' selection rows in memory; the database links them through SYSREPORTSELECTION.
             iFormulaID = 1 'Initialize the formula identifier
@@ -357,7 +361,11 @@ Partial Public Class frmReports2
             End If
         Catch myException As Exception
             ' Rows added before the failure stay in both tables.
+            blnSelectionLoadFailed = True
             s3GBCode.cMsgBoxOK("OK", "There was an error opening the report selection data.", "Error", False, False)
+        Finally
+            If myRecordDetail IsNot Nothing AndAlso myRecordDetail.State <> ADODB.ObjectStateEnum.adStateClosed Then myRecordDetail.Close()
+            If myRecord IsNot Nothing AndAlso myRecord.State <> ADODB.ObjectStateEnum.adStateClosed Then myRecord.Close()
         End Try
     End Sub
     ''' <summary>
@@ -391,6 +399,8 @@ Partial Public Class frmReports2
         Dim myMainRow As DataRow
 
         Try
+            blnSelectionSaveFailed = False
+            If blnSelectionLoadFailed Then Throw New InvalidOperationException("The report selection data was not fully loaded.")
             'Determine the unique identity of the report object
             myReportSelectionID = CLng(Split(myReport.Tag, ",")(0))
 
@@ -448,6 +458,7 @@ Partial Public Class frmReports2
                 Next
             Next
         Catch myException As Exception
+            blnSelectionSaveFailed = True
             s3GBCode.cMsgBoxOK("OK", "There was an error saving the report selection data.", "Error", False, False)
         End Try
     End Sub
@@ -484,10 +495,10 @@ Partial Public Class frmReports2
                 SaveParameters()
                 SaveReportStatic()
                 SaveSubReports()
-                ' The designer is marked as saved only after every save step has run.
-                designPanel.ReportState = ReportState.Saved
+                ' The designer is marked as saved only after every save step has run and the selection was saved.
+                If Not blnSelectionSaveFailed Then designPanel.ReportState = ReportState.Saved
                 blnSaving = False
-                s3GBCode.cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved", False, False)
+                If Not blnSelectionSaveFailed Then s3GBCode.cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved", False, False)
             End If
             Return False
         Else
