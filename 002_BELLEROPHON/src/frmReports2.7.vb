@@ -14,6 +14,7 @@ Partial Public Class frmReports2
     Private Sub PopFields()
 
         'Replace the fields table with a fresh one from agREPORTFIELDS
+        Dim partfieldRS As Recordset = Nothing
         Try
             ' A new DataSet is built on every call, so earlier tables and relations are dropped
             ' with the old one rather than cleared.
@@ -133,7 +134,6 @@ Partial Public Class frmReports2
             bFirst = False
             Dim i As Integer
             Dim j As Integer
-            Dim partfieldRS As Recordset
             partfieldRS = New Recordset
             ' A keyset cursor is used because RecordCount reports -1 on a forward-only cursor,
             ' which would skip the loop below.
@@ -240,7 +240,7 @@ Partial Public Class frmReports2
 
                 End While
             End If
-            ' If an exception is thrown, this Close is skipped and the recordset stays open.
+            ' If an exception is thrown, this Close is skipped and the Catch closes the recordset.
             partfieldRS.Close()
             gridParamFields.DataSource = myFieldParamTable
             ' The final argument groups the grid by the first sort column, so rows are grouped by
@@ -252,6 +252,9 @@ Partial Public Class frmReports2
             ' Any failure leaves the form partly rebuilt: the lists are cleared and myReportSet is
             ' replaced, but the grids may not be bound.
             cMsgBoxOK("OK", "There was an error populating the data.", "Error", False, False)
+            If partfieldRS IsNot Nothing AndAlso partfieldRS.State <> CInt(ObjectStateEnum.adStateClosed) Then
+                partfieldRS.Close()
+            End If
         End Try
     End Sub
 
@@ -371,17 +374,17 @@ Partial Public Class frmReports2
                         ' For example, "ORDERS_1" becomes "ORDERS_2", and a matching field "Total"
                         ' becomes "Total_2" in table "ORDERS_2".
                         arrTablesIncrement.Add(sSplit(0) + "_" + (CInt(sSplit(1)) + 1).ToString)
+                        For j = 0 To arrFields.Count - 1
+                            Dim Field As PrintField = CType(arrFields(j), PrintField)
+                            If Field.Table = CustomerRS.Fields("sTABLE").Value Then
+                                Dim postField As New PrintField
+                                postField.Table = sSplit(0) + "_" + (CInt(sSplit(1)) + 1).ToString
+                                postField.ActName = Field.ActName
+                                postField.Name = Field.Name & "_" & (CInt(sSplit(1)) + 1).ToString
+                                arrFieldsIncrement.Add(postField)
+                            End If
+                        Next
                     End If
-                    For j = 0 To arrFields.Count - 1
-                        Dim Field As PrintField = CType(arrFields(j), PrintField)
-                        If Field.Table = CustomerRS.Fields("sTABLE").Value Then
-                            Dim postField As New PrintField
-                            postField.Table = sSplit(0) + "_" + (CInt(sSplit(1)) + 1).ToString
-                            postField.ActName = Field.ActName
-                            postField.Name = Field.Name & "_" & (CInt(sSplit(1)) + 1).ToString
-                            arrFieldsIncrement.Add(postField)
-                        End If
-                    Next
                 Next
                 CustomerRS.MoveNext()
             End While
