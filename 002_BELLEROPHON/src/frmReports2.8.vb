@@ -85,7 +85,7 @@ Partial Public Class frmReports2
                 ' Both tables get their base name as alias here; later copies of a table get
                 ' numbered aliases.
                 myFromString = myFromString & Split(linkCurr.sTable1, "_")(0).ToString & " AS " & strSource & strJoin & Split(linkCurr.sTable2, "_")(0).ToString & " AS " & strDest & " ON " & strSource & _
-                    "." & linkCurr.sField1 & "=" & linkCurr.sTable2 & "." & linkCurr.sField2
+                    "." & linkCurr.sField1 & "=" & strDest & "." & linkCurr.sField2
 
                 arrFromTables.Add(strSource)
                 arrFromTables.Add(strDest)
