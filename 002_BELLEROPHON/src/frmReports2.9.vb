@@ -264,8 +264,8 @@ Partial Public Class frmReports2
                     Me.myExecString = "SELECT agREPORTLINKS_1.sTABLE FROM agREPORTLINKS INNER JOIN agREPORTFIELDSDET ON " & _
                     "agREPORTLINKS.SYSREPORTLINKS = agREPORTFIELDSDET.SYSREPORTLINKS INNER JOIN agREPORTLINKS AS " & _
                     "agREPORTLINKS_1 ON agREPORTLINKS.iLINKID = agREPORTLINKS_1.SYSREPORTLINKS LEFT OUTER JOIN agREPORTFIELDS ON agREPORTFIELDSDET.SYSREPORTFIELDS = agREPORTFIELDS.SYSREPORTFIELDS " & _
-                    "WHERE agREPORTFIELDS.sFRFIELD='" & CheckString(sFrField) & "' AND (agREPORTLINKS_1.SYSREPORTLINKS=" & theLink.ID1.ToString & " AND agREPORTLINKS.SYSREPORTLINKS=" & theLink.ID2.ToString & ") OR " & _
-                    "(agREPORTLINKS_1.SYSREPORTLINKS=" & theLink.ID2.ToString & " AND agREPORTLINKS.SYSREPORTLINKS=" & theLink.ID1.ToString & ")"
+                    "WHERE agREPORTFIELDS.sFRFIELD='" & CheckString(sFrField) & "' AND ((agREPORTLINKS_1.SYSREPORTLINKS=" & theLink.ID1.ToString & " AND agREPORTLINKS.SYSREPORTLINKS=" & theLink.ID2.ToString & ") OR " & _
+                    "(agREPORTLINKS_1.SYSREPORTLINKS=" & theLink.ID2.ToString & " AND agREPORTLINKS.SYSREPORTLINKS=" & theLink.ID1.ToString & "))"
                     Me.myExec.CommandText = Me.myExecString
                     Me.myExec.Connection = Me.myDad.myOleConnection
                     Dim myObj As Object = Me.myExec.ExecuteScalar
@@ -398,9 +398,10 @@ Partial Public Class frmReports2
                     iJ = iJ + 1
                 End While
                 ' An equivalent link waiting in arrLinks is now covered, so the first one found is
-                ' removed. The new link is then not added to arrCurrLinks.
+                ' removed. The new link is still added to arrCurrLinks.
+                Dim bRemoved As Boolean = False
                 iJ = 0
-                While iJ < Me.arrLinks.Count And Not bAdded
+                While iJ < Me.arrLinks.Count And Not bAdded And Not bRemoved
                     Dim theOtherLink As Link = Me.arrLinks.Item(iJ)
                     If theNewLink.sField1 = theOtherLink.sField1 And _
                        theNewLink.sField2 = theOtherLink.sField2 And _
@@ -409,7 +410,7 @@ Partial Public Class frmReports2
                        theNewLink.bSelectAll1 = theOtherLink.bSelectAll1 And _
                        theNewLink.bSelectAll2 = theOtherLink.bSelectAll2 _
                        Then
-                        bAdded = True
+                        bRemoved = True
                         Me.arrLinks.RemoveAt(iJ)
                         iJ = iJ - 1
                     End If
