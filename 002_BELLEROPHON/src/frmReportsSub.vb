@@ -95,14 +95,14 @@ Public Class frmReportsSub
                             boolHold = True
                             dtRow.Item("Value Type") = rsField.sType
                             ' A Field value is saved as the lookup's FULLFIELD, "table.field".
-                            ' Only the part after the first dot is put back, and a value with no
-                            ' dot leaves Value empty.
+                            ' The whole value is put back, and a value with no dot leaves Value
+                            ' empty.
                             If rsField.sType = "Field" Then
                                 ' If it is a field, split it to get the field name/tbale name
                                 Dim tempArray() As String = Split(rsField.sValue, ".")
 
                                 If tempArray.Length > 1 Then
-                                    dtRow.Item("Value") = tempArray(1)
+                                    dtRow.Item("Value") = rsField.sValue
                                 End If
                             Else
                                 dtRow.Item("Value") = rsField.sValue
@@ -395,17 +395,16 @@ Public Class frmReportsSub
             'SubRep creating variable
             Dim mySubRep As New mySubRepSource
             ' The loop stops at the first parameter without a value, and boolHold then blocks the
-            ' save. With no parameter rows, the report file is never fetched and the layout is
-            ' never loaded.
+            ' save. The report file is fetched and the layout loaded once, before the loop.
+            s3GBCode.GetFileFromDB("iREPORT", "agREPORTS", "SYSREPORTS=" & myRepTable.Rows(gridViewReports.FocusedRowHandle).Item("SYSREPORTS").ToString, cnstFILEPATH & "SubRep", myDad)
+            'Creates the SubRep report and Layout object from the existing file
+            mySubRep.LoadLayout(cnstFILEPATH & "SubRep")
             Do While j < myParamTable.Rows.Count And boolHold = False
                 Dim calTemp As New DevExpress.XtraReports.UI.CalculatedField
                 Dim strCTag As String = ""
 
                 'inserts the parameter values into property values for the subreport
                 'creating the user defined field
-                s3GBCode.GetFileFromDB("iREPORT", "agREPORTS", "SYSREPORTS=" & myRepTable.Rows(gridViewReports.FocusedRowHandle).Item("SYSREPORTS").ToString, cnstFILEPATH & "SubRep", myDad)
-                'Creates the SubRep report and Layout object from the existing file
-                mySubRep.LoadLayout(cnstFILEPATH & "SubRep")
 
                 If myParamTable.Rows(j).Item("Value") Is Nothing OrElse myParamTable.Rows(j).Item("Value") Is DBNull.Value Then
                     boolHold = True
