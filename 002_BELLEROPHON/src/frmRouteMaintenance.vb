@@ -70,7 +70,7 @@ Public Class frmRouteMaintenance
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         'route update sql
-        If txtroutename.Text <> "" And ComGroups.Text <> "" Then
+        If txtroutename.Text <> "" And ComGroups.Text <> "" AndAlso GvRouteTypes.GetDataRow(GvRouteTypes.FocusedRowHandle) IsNot Nothing Then
             Dim r As DataRow = GvRouteTypes.GetDataRow(GvRouteTypes.FocusedRowHandle)
             If s3GBCode.cMsgBox("OK", "Cancel", "Please confirm that you wish update the route " & r.Item("Name") & "?", "Confirm Update", False, False) = 1 Then
 
@@ -90,10 +90,10 @@ Public Class frmRouteMaintenance
                     MsgBox(exy.ToString)
                 End Try
 
-            Else
-                s3GBCode.cMsgBoxOK("OK", "Please select a route to amend and fill in all fields", "Error on Update", True, True)
             End If
             PopRoutes()
+        Else
+            s3GBCode.cMsgBoxOK("OK", "Please select a route to amend and fill in all fields", "Error on Update", True, True)
         End If
     End Sub
 
@@ -113,6 +113,7 @@ Public Class frmRouteMaintenance
             Try
                 seed = az.ExecuteScalar
             Catch ee As Exception
+                MsgBox(ee.ToString)
             End Try
         End If
         PopRoutes()
@@ -132,6 +133,7 @@ Public Class frmRouteMaintenance
         strQuery = strQuery + " agMACHINEGROUPS ON agROUTETYPETYPES.GroupId = agMACHINEGROUPS.sSYSMACHINEGROUPS "
         Try
             myTableCheckcel.Open(strQuery, mydad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, -1)
+            myTableCheckcel.Close()
             Dim sqlMecheckA As New OleDb.OleDbDataAdapter(strQuery, mydad.myOleConnection)
             Dim myDatasetMecheck As New DataTable("types")
             sqlMecheckA.Fill(myDatasetMecheck)
@@ -333,6 +335,7 @@ Public Class frmRouteMaintenance
                     getSubTypes(routeID)
                     clearDetails()
                 Catch ex As Exception
+                    MsgBox(ex.ToString)
 
                 End Try
             Else
@@ -447,6 +450,7 @@ Public Class frmRouteMaintenance
                             Commu.ExecuteScalar()
                             getSubTypes(routeID)
                         Catch ex As Exception
+                            MsgBox(ex.ToString)
 
                         End Try
                     End If
