@@ -111,7 +111,8 @@ Public Class frmRoutes
 
         If Not TxtCost.Text = "" And _
          Not TxtCode.Text = "" And _
-         Not TxtRouteName.Text = "" Then
+         Not TxtRouteName.Text = "" And _
+         GvRoutes.GetFocusedRowCellValue("SYSID") IsNot Nothing Then
 
             Dim RoutesAmend As New OleDb.OleDbCommand
             Dim query1 As String = "UPDATE s3ROUTESTAGES SET " & _
@@ -157,6 +158,7 @@ Public Class frmRoutes
             Try
                 Dim checker As Integer = RoutesRemove.ExecuteScalar
             Catch ex As Exception
+                MsgBox(ex.ToString)
             End Try
 
         End If
@@ -208,15 +210,15 @@ Public Class frmRoutes
             Dim da1 As New OleDb.OleDbDataAdapter(SQL1, mydad.myOleConnection)
             Dim dt1 As New DataTable("TBLtypes")
             da1.Fill(dt1)
+            rs1.Close()
 
             ds.Tables.Add(dt)
             ds.Tables.Add(dt1)
 
             ' The relation links each route's SYSID to RouteSys in the types table, which makes
-            ' the grid show attached work types as detail rows. By default it also adds
-            ' constraints, so every RouteSys must match a loaded route SYSID. Otherwise Add
-            ' throws, and the catch leaves the grid showing its previous data.
-            Dim Drel As New DataRelation("grouping", ds.Tables("TBLroutes").Columns("SYSID"), ds.Tables("TBLtypes").Columns("RouteSys"))
+            ' the grid show attached work types as detail rows. It adds no constraints, so a
+            ' RouteSys that matches no loaded route SYSID is simply not shown.
+            Dim Drel As New DataRelation("grouping", ds.Tables("TBLroutes").Columns("SYSID"), ds.Tables("TBLtypes").Columns("RouteSys"), False)
             ds.Relations.Add(Drel)
             GcRoutes.DataSource = dt
 
@@ -228,6 +230,8 @@ Public Class frmRoutes
 
 
         Catch ex As Exception
+        Finally
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
 
 
@@ -336,6 +340,7 @@ Public Class frmRoutes
                     rs2.MoveNext()
                 End While
             End If
+            rs2.Close()
         Catch ex As Exception
 
         End Try
@@ -450,11 +455,12 @@ Public Class frmRoutes
     '**********************************************************************************************
     Private Sub BtnAddType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddType.Click
 
-        ' Only the route fields are checked here; the type key comes from HiddenTypeIdList and the
-        ' route key from the focused row.
+        ' Only the route fields and the focused route are checked here; the type key comes from
+        ' HiddenTypeIdList and the route key from the focused row.
         If Not TxtCost.Text = "" And _
          Not TxtCode.Text = "" And _
-         Not TxtRouteName.Text = "" Then
+         Not TxtRouteName.Text = "" And _
+         GvRoutes.GetFocusedRowCellValue("SYSID") IsNot Nothing Then
 
 
             Dim RoutesADD As New OleDb.OleDbCommand
