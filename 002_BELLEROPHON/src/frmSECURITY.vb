@@ -71,6 +71,8 @@ Public Class frmSECURITY
                 rs.MoveNext()
             End While
         Catch ex As Exception ' most likely rs not set up correctly
+        Finally
+            rs.Close()
         End Try
     End Sub
     Private Sub GetScreens()
@@ -136,6 +138,7 @@ Public Class frmSECURITY
                 Call GetModules()
                 tbModule.Text = ""
             Catch ex As Exception
+                s3GBCode.cMsgBoxOK("OK", "The module could not be added", "Error", True, True)
             End Try
         Else
             s3GBCode.cMsgBoxOK("OK", "Boxes cannot be empty", "Error", True, True)
@@ -160,7 +163,7 @@ Public Class frmSECURITY
             cmd.Parameters.AddWithValue("?", tbFormName.Text)
             Try
                 cmd.ExecuteScalar()
-                Call GetModules()
+                Call GetScreens()
                 tbScreen.Text = ""
                 tbFormName.Text = ""
             Catch ex As Exception
