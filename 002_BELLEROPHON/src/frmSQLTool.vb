@@ -81,10 +81,23 @@ Public Class frmSQLTool
         oOleCmd.Connection = myDad.myOleConnection
 
         Try
-            nRtn = oOleCmd.ExecuteNonQuery
-            ' ExecuteNonQuery gives a negative count for a command that returns rows. Such a
-            ' command is then run a second time through the adapter in PopDataGrid to fetch the
-            ' rows, so anything else in the same text also runs twice.
+            Dim dtRows As DataTable = Nothing
+            Using oReader As OleDb.OleDbDataReader = oOleCmd.ExecuteReader
+                If oReader.FieldCount > 0 Then
+                    dtRows = New DataTable("Data")
+                    For i As Integer = 0 To oReader.FieldCount - 1
+                        dtRows.Columns.Add(If(dtRows.Columns.Contains(oReader.GetName(i)), oReader.GetName(i) & i, oReader.GetName(i)), GetType(Object))
+                    Next
+                    Do While oReader.Read
+                        dtRows.Rows.Add(Enumerable.Range(0, oReader.FieldCount).Select(Function(i) oReader(i)).ToArray())
+                    Loop
+                    nRtn = -1
+                Else
+                    nRtn = Math.Max(oReader.RecordsAffected, 0)
+                End If
+            End Using
+            ' The command runs once. A negative count marks a command that returned rows, which
+            ' are already loaded into dtRows for the grid.
             If nRtn >= 0 Then
                 ' Hides the column list, but the grid still shows the rows from the previous
                 ' query.
@@ -94,9 +107,9 @@ Public Class frmSQLTool
             If nRtn < 0 Then
                 ' The command returned data so we need to populate the grid
                 Try
-                    PopDataGrid(sSQL)
-                    ' Errors from either step are swallowed here. PopDataGrid and PopColList
-                    ' report their own failures.
+                    ShowDataGrid(dtRows)
+                    ' Errors from either step are swallowed here. PopColList reports its own
+                    ' failures.
                     PopColList()
                 Catch ex As Exception
                 End Try
@@ -163,6 +176,14 @@ Public Class frmSQLTool
         Cursor.Current = Cursors.Default
 
     End Sub
+    Private Sub ShowDataGrid(ByVal dt As DataTable)
+        gvData.Columns.Clear()
+        gcData.DataSource = dt
+        lblRowCount.Text = gvData.RowCount.ToString & " records."
+        If gvData.RowCount = 0 Then
+            cMsgBoxOK("Ok", "There were no records returned. Please check your SQL text and ensure there is no 'USE' command at the beginning.", "No records", False, False)
+        End If
+    End Sub
     Private Sub meSQL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles meSQL.KeyDown
 
         If e.KeyCode = System.Windows.Forms.Keys.F5 Then
@@ -190,10 +211,9 @@ Public Class frmSQLTool
                     Dim readText As String
                     Do
                         readText = myReader.ReadLine
-                        ' The append also runs after the final ReadLine returns Nothing, so every
-                        ' line gets CRLF plus one extra at the end. A two-line file "a","b"
-                        ' becomes "a" CRLF "b" CRLF CRLF.
-                        Me.meSQL.Text = Me.meSQL.Text & readText & Chr(13) & Chr(10)
+                        ' Every line read gets CRLF appended. Nothing is appended once ReadLine
+                        ' returns Nothing.
+                        If readText IsNot Nothing Then Me.meSQL.Text = Me.meSQL.Text & readText & Chr(13) & Chr(10)
                     Loop While readText IsNot Nothing
                     myReader.Close()
                 End Using
@@ -217,9 +237,8 @@ Public Class frmSQLTool
             Cursor.Current = Cursors.WaitCursor
             Try
                 Dim oWriter As IO.StreamWriter = IO.File.CreateText(oSaveDialog.FileName)
-                ' WriteLine adds a line break after the text, so each open and save cycle
-                ' lengthens the text.
-                oWriter.WriteLine(meSQL.Text)
+                ' The text is written as it stands, with no line break added after it.
+                oWriter.Write(meSQL.Text)
                 oWriter.Flush()
                 oWriter.Close()
             Catch ex As Exception
