@@ -236,6 +236,7 @@ Public Class frmSalesAnalysis
         If Me.cbOrders.Checked And Not Me.cbValue.Checked And Me.cbUnits.Checked Then Chart1.ChartAreas(0).AxisY.Title = Chart1.ChartAreas(0).AxisY.Title & "Number of Orders / Number of Units"
         If Not Me.cbOrders.Checked And Me.cbValue.Checked And Me.cbUnits.Checked Then Chart1.ChartAreas(0).AxisY.Title = Chart1.ChartAreas(0).AxisY.Title & "Value of Orders (£k) / Number of Units"
         If Me.cbOrders.Checked And Me.cbValue.Checked And Me.cbUnits.Checked Then Chart1.ChartAreas(0).AxisY.Title = Chart1.ChartAreas(0).AxisY.Title & "Number of Orders / Value of Orders (£k) / Number of Units"
+        If Not Me.cbOrders.Checked And Not Me.cbValue.Checked And Me.cbUnits.Checked Then Chart1.ChartAreas(0).AxisY.Title = Chart1.ChartAreas(0).AxisY.Title & "Number of Units"
         ' Only Enable3D depends on cb3d. The rotation set by the scroll bars is not touched here,
         ' so it survives a refresh.
         If Me.cb3d.Checked Then
@@ -274,7 +275,7 @@ Public Class frmSalesAnalysis
         Dim myDT As DataTable
         Try
             ' Any failure from here on, including MoveFirst on a result with no period rows for
-            ' the chosen year, lands in the empty Catch. The chart then stays blank and no message
+            ' the chosen year, lands in the Catch. The chart then stays blank and an error message
             ' is shown.
             myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockBatchOptimistic, CommandTypeEnum.adCmdText)
             myRS.MoveFirst()
@@ -623,6 +624,7 @@ Public Class frmSalesAnalysis
             ' it must come after every series is defined.
             Chart1.DataBind()
         Catch ex As Exception
+            cMsgBoxOK("OK", "An error occured populating the Chart", "ERROR", True, True)
         End Try
         ' Outside the Try, so the wait cursor is restored even when the query fails.
         Cursor.Current = Cursors.Default
@@ -652,6 +654,7 @@ Public Class frmSalesAnalysis
         Catch ex As Exception
             cMsgBoxOK("OK", "An error occured populating the Customer Types", "ERROR", True, True)
         End Try
+        myRS.Close()
     End Sub
     ''' <summary>
     ''' Same layout as GetCustTypes: SYSID in column 0, outlet NAME in column 1. The same rules
@@ -674,6 +677,7 @@ Public Class frmSalesAnalysis
         Catch ex As Exception
             cMsgBoxOK("OK", "An error occured populating the Sales Outlets", "ERROR", True, True)
         End Try
+        myRS.Close()
     End Sub
 
     ''' <summary>
@@ -806,6 +810,8 @@ Public Class frmSalesAnalysis
             End While
             cbYear.Text = myPeriodYear
         Catch ex As Exception
+        Finally
+            If myRS.State <> ObjectStateEnum.adStateClosed Then myRS.Close()
         End Try
     End Sub
     Private Sub cbYear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbYear.Click
@@ -835,7 +841,8 @@ Public Class frmSalesAnalysis
     Private Sub CopyToClip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClip.Click
         ' Copies only the selected cells, with their column header text.
         Me.dgvData.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
-        Clipboard.SetDataObject(Me.dgvData.GetClipboardContent())
+        Dim myContent As DataObject = Me.dgvData.GetClipboardContent()
+        If myContent IsNot Nothing Then Clipboard.SetDataObject(myContent)
     End Sub
     ''' <summary>
     ''' MouseHover handler for every control. sender is late-bound, so a control without Text, or
