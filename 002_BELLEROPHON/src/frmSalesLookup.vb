@@ -343,15 +343,15 @@ Public Class frmSalesLookup
         If ans = 1 Then
             Dim myCmd As New OleDb.OleDbCommand
             With myDad
-                ' The selected list item is still read after this delete. The list must not be
-                ' reloaded before the renumbering below.
+                ' The deleted row's order is read from lblOrder after this delete. The list must
+                ' not be reloaded before the renumbering below.
                 myCmdString = "DELETE FROM s3ORDERSTATUS WHERE SYSID=" & lblSYSID.Text
                 myCmd.CommandText = myCmdString
                 myCmd.Connection = .myOleConnection
                 myCmd.ExecuteScalar()
                 ' Renumbering starts at the row just after the deleted one. Deleting order 2 of 5
                 ' gives MylOrder 3.
-                MylOrder = CShort(CDbl(lviewOrderStatus.SelectedItems(0).SubItems.Item(3).Text) + 1)
+                MylOrder = CShort(CDbl(lblOrder.Text) + 1)
                 ' This is the old row count. In that example the count is 6, so myCount is 5.
                 myCount = myOrderStatusRecCount - 1
                 ' The loop must run upward. Each row is moved down into the gap the previous step
@@ -632,15 +632,15 @@ Public Class frmSalesLookup
             Dim myCmd As New OleDb.OleDbCommand
             With myDad
                 Try
-                    ' The renumbering below still reads the selected list item, so the list is
-                    ' only reloaded after it.
+                    ' The renumbering below reads the deleted row's order from lbl3Order, and the
+                    ' list is only reloaded after it.
                     myCmdString = "DELETE FROM s3ORDERPROGRESS WHERE SYSID=" & lbl3SYSID.Text
                     myCmd.CommandText = myCmdString
                     myCmd.Connection = .myOleConnection
                     myCmd.ExecuteScalar()
                     ' Rows after the deleted stage move down by one. Deleting stage 3 of 6 gives
                     ' updates 4→3, 5→4 and 6→5, run in that order.
-                    MylOrder = CShort(CDbl(lviewOrderProgress.SelectedItems(0).SubItems.Item(3).Text) + 1)
+                    MylOrder = CShort(CDbl(lbl3Order.Text) + 1)
                     myCount = myOrderProgressRecCount - 1
                     For i = MylOrder To myCount
                         myCmdString = "UPDATE s3ORDERPROGRESS SET oORDER=" & Str(i - 1) & " WHERE oORDER=" & i.ToString
