@@ -99,7 +99,9 @@ Partial Public Class frmSalesNew
 
                     Dim mylvItemsPrice As ListViewItem = Nothing
                     ' Every matching price row gets selected and the last match sets the price;
-                    ' with no match the list price label keeps its old text.
+                    ' with no match the list price is left at 0.
+                    Me.lblListPrice.Text = "0"
+                    Me.myOldDiscPrice = 0
                     For Each mylvItemsPrice In Me.lvItemsPrice.Items
                         If lviewItems.SelectedItems(0).SubItems(18).Text = mylvItemsPrice.SubItems(13).Text Then
                             Me.lblListPrice.Text = mylvItemsPrice.SubItems(11).Text
@@ -119,6 +121,9 @@ Partial Public Class frmSalesNew
                     If getItemSoldBy(lblSTOCKID.Text) = "L" Then
                         lblWtopLen.Visible = True
                         txtWtopLen.Visible = True
+                        lblWtopDepth.Visible = False
+                        txtWtopDepth.Visible = False
+                        txtWtopDepth.Text = "0"
                         txtWtopLen.Text = lviewItems.SelectedItems(0).SubItems(10).Text
                         myOldWtopLen = CDbl(txtWtopLen.Text)
                     End If
@@ -195,7 +200,7 @@ Partial Public Class frmSalesNew
         ' -1.
         myStockInfo.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
         If myStockInfo.RecordCount > 0 Then
-            GetProdType = CStr(myStockInfo.Fields(myField).Value)
+            GetProdType = s3GBCode.FixNull(myStockInfo.Fields(myField).Value)
         End If
 
         myStockInfo.Close()
