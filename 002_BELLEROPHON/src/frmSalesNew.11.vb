@@ -342,11 +342,11 @@ Partial Public Class frmSalesNew
                 If bCalcPrices Then
                     If Not IsFOC() Then
                         If lblITEMTYPEID.Text = "18" Then
-                            UpdateData("s3ORDERPRICE", "sCARR", Format(tot_price_carr, "0.00").ToString, "sORDERNO=" & iOrdNo)
-                            UpdateData("s3ORDERPRICE", "sAPPL", Format(tot_price_app, "0.00").ToString, "sORDERNO=" & iOrdNo)
+                            UpdateData("s3ORDERPRICE", "sCARR", tot_price_carr.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                            UpdateData("s3ORDERPRICE", "sAPPL", tot_price_app.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                         Else
-                            UpdateData("s3ORDERPRICE", "sFURN", Format(tot_price, "0.00").ToString, "sORDERNO=" & iOrdNo)
-                            UpdateData("s3ORDERPRICE", "sAPPL", Format(tot_price_app, "0.00").ToString, "sORDERNO=" & iOrdNo)
+                            UpdateData("s3ORDERPRICE", "sFURN", tot_price.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                            UpdateData("s3ORDERPRICE", "sAPPL", tot_price_app.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                         End If
 
                     End If
@@ -441,9 +441,9 @@ Partial Public Class frmSalesNew
         strVals = mySYSID & "," & lblSTOCKID.Text & "," & iItemRangeID.ToString & "," & _
                   iItemCarcassID.ToString & "," & iItemHandleID.ToString & "," & iItemDrawerHandleID.ToString() & "," & _
                   strHanding & "," & strDecorEndSQL & "," & strDecorHandSQL & "," & iQty & "," & _
-                  strLength & "," & myList.ToString & "," & Str(myDad.UserId) & ",'" & _
-                  Format(Now, "MM/dd/yyyy HH:mm") & "'," & iOrdNo & "," & Format(nDiscount, "0.00").ToString & ",'" & strNotes & "','False'," & _
-                  strWidth & "," & sCustCurr.ToString & "," & dExchRate.ToString & ",'" & s3GBCode.CheckString(txtItem.Text) & "'," & s3GBCode.cnstVATVALUE.ToString
+                  strLength & "," & myList.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Str(myDad.UserId) & ",'" & _
+                  Format(Now, "MM/dd/yyyy HH:mm") & "'," & iOrdNo & "," & nDiscount.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture) & ",'" & strNotes & "','False'," & _
+                  strWidth & "," & sCustCurr.ToString & "," & dExchRate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & s3GBCode.CheckString(txtItem.Text) & "'," & s3GBCode.cnstVATVALUE.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         Call SaveData("s3ORDERDETAIL", strCols, strVals)
         UpdateUserModified()
