@@ -54,15 +54,15 @@ Partial Public Class frmSalesNew
         UpdateData("s3ORDERDETAIL", "sQTY", NumericSqlValue(txtQty.Text), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sLENGTH", NumericSqlValue(txtWtopLen.Text), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sWIDTH", NumericSqlValue(txtWtopDepth.Text), "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sLIST", myList.ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sLIST", myList.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sUSERMOD", Str(myDad.UserId), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sUSERDATE", "'" & Format(Now, "MM/dd/yyyy HH:mm") & "'", "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sTOTALDISC", Format(myDiscPrice, "0.00").ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sTOTALDISC", myDiscPrice.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sLINENOTES", "'" & myNotes & "'", "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "SYSCURRENCIES", iCurrency.ToString, "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sITEMCODE", "'" & CheckString(txtItem.Text) & "'", "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sVATRATE", (cnstVATVALUE).ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateUserModified()
 
 
@@ -367,11 +367,13 @@ Partial Public Class frmSalesNew
                             If bCalcPrices Then
                                 If Not IsFOC() Then
                                     If lblITEMTYPEID.Text = "18" Then
-                                        UpdateData("s3ORDERPRICE", "sCARR", Format(CDbl(myTotalAss), "0.00").ToString, "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sAPPL", Format(CDbl(myTotalCarr), "0.00").ToString, "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sCARR", CDbl(myTotalAss).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sFURN", CDbl(myTotalPrice).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sAPPL", CDbl(myTotalCarr).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                                     Else
-                                        UpdateData("s3ORDERPRICE", "sFURN", Format(CDbl(myTotalPrice), "0.00").ToString, "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sAPPL", Format(CDbl(myTotalCarr), "0.00").ToString, "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sFURN", CDbl(myTotalPrice).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sAPPL", CDbl(myTotalCarr).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sCARR", CDbl(myTotalAss).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                                     End If
                                 End If
                             End If
