@@ -315,6 +315,7 @@ Partial Public Class frmSalesNew
         If myRs.RecordCount > 0 Then
             myReturn = (FixNull(myRs.Fields(myField).Value.ToString))
         End If
+        myRs.Close()
 
         Return myReturn
     End Function
@@ -323,7 +324,7 @@ Partial Public Class frmSalesNew
         Dim myReturn As String
         Dim myRs As New ADODB.Recordset
         Dim mySQL As String
-        myReturn = ""
+        myReturn = "0"
 
         mySQL = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
 
@@ -332,6 +333,7 @@ Partial Public Class frmSalesNew
         If myRs.RecordCount > 0 Then
             myReturn = (FixNull(myRs.Fields(myField).Value.ToString))
         End If
+        myRs.Close()
 
         Return CDbl(myReturn)
     End Function
@@ -360,7 +362,7 @@ Partial Public Class frmSalesNew
             myCmd2.CommandText = mySQL
             myReturn = myCmd2.Execute
         Catch myE As Exception
-            myReturn = myE.ToString
+            Throw
         End Try
 
         Return myReturn
