@@ -13,7 +13,7 @@ Partial Public Class frmSalesNew
     ''' </summary>
     Private Sub btnUseCustDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUseCustDetails.Click
         'get selected customer details
-        Dim MyRec As Recordset
+        Dim MyRec As Recordset = Nothing
         Dim strQry As String
         Dim retString As String()
         Try
@@ -64,9 +64,7 @@ Partial Public Class frmSalesNew
                 txtCustRefNo.Text = MyRec.Fields("CUSTSYSID").Value
                 txtCustNo.Text = MyRec.Fields("CUSTOMERNO").Value
                 lblCustType.Text = GetCustomerType(MyRec.Fields("CUSTSYSID").Value.ToString)
-                ' CLng throws on a null TYPE. The fields above are already filled by then, but the
-                ' order row is not updated.
-                iCustTypeID = CLng(MyRec.Fields("TYPE").Value)
+                iCustTypeID = FixNullInt(MyRec.Fields("TYPE").Value)
                 lblCUSTID.Text = MyRec.Fields("CUSTSYSID").Value
                 lblCUSTADDID.Text = MyRec.Fields("CUSTADDID").Value
                 lblOutletDisc.Text = MyRec.Fields("DISCOUNT").Value
@@ -120,6 +118,8 @@ Partial Public Class frmSalesNew
 
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error with Customer Record.", "Error", False, False)
+        Finally
+            If MyRec IsNot Nothing AndAlso MyRec.State <> ObjectStateEnum.adStateClosed Then MyRec.Close()
         End Try
 
     End Sub
@@ -174,7 +174,7 @@ Partial Public Class frmSalesNew
     ''' </summary>
     Private Sub btnUseDelDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUseDelDetails.Click
         'get the details for the new delivery customer
-        Dim MyRec As Recordset
+        Dim MyRec As Recordset = Nothing
         Dim strQry As String
         Try
             ' Uses the same green-only rule as the customer pick, but raises no alert.
@@ -222,6 +222,8 @@ Partial Public Class frmSalesNew
 
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error with Delivery Record.", "Error", False, False)
+        Finally
+            If MyRec IsNot Nothing AndAlso MyRec.State <> ObjectStateEnum.adStateClosed Then MyRec.Close()
         End Try
     End Sub
 
