@@ -27,8 +27,8 @@ Partial Public Class frmSalesNew
 #Region "Customers"
 
     Private Sub GetCustInfo()
+        Dim myRs As New Recordset
         Try
-            Dim myRs As New Recordset
             Dim mySQL As String = ""
 
             mySQL = ""
@@ -56,7 +56,7 @@ Partial Public Class frmSalesNew
                 ' bCalcPrices, bUseOutletDisc and iOutletID. When no row is found it is never
                 ' called, so those three keep whatever values they already had.
                 lblCustType.Text = GetCustomerType(myRs.Fields("CUSTID").Value.ToString)
-                iCustTypeID = myRs.Fields("TYPE").Value
+                iCustTypeID = FixNullInt(myRs.Fields("TYPE").Value)
 
                 txtCustRefNo.Text = myRs.Fields("CUSTID").Value
                 txtCustNo.Text = myRs.Fields("CUSTOMERNO").Value
@@ -104,6 +104,7 @@ Partial Public Class frmSalesNew
             ' error message.
             GetUserUpdateInfo()
         Catch ex As Exception
+            If myRs.State <> ADODB.ObjectStateEnum.adStateClosed Then myRs.Close()
             cMsgBoxOK("Ok", "There was an Error retrieving the Customer Information.", "Error", False, False)
         End Try
     End Sub
@@ -132,8 +133,8 @@ Partial Public Class frmSalesNew
         myRs.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If myRs.RecordCount > 0 Then
-            If myRs.Fields("CODE").Value <> "E" Then
-                mystring = myRs.Fields("CODE").Value
+            If FixNull(myRs.Fields("CODE").Value) <> "E" Then
+                mystring = FixNull(myRs.Fields("CODE").Value)
             Else
                 mystring = FixNull(myRs.Fields("OUTLETTYPE").Value)
             End If
@@ -164,6 +165,7 @@ Partial Public Class frmSalesNew
             iOutletID = 0
         End If
 
+        myRs.Close()
         Return mystring
     End Function
 
