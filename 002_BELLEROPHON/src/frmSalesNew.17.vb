@@ -25,8 +25,8 @@ Partial Public Class frmSalesNew
     ''' first, for its connection and SecClear.
     ''' </summary>
     Private Sub GetOrderInfo()
+        Dim RsTemp As New ADODB.Recordset
         Try
-            Dim RsTemp As New ADODB.Recordset
             Dim sSQL As String = ""
             ' CLng throws if iOrdNo is empty or not numeric. The Catch then shows the generic
             ' error and nothing is loaded. The conversion also means only a number reaches the SQL
@@ -236,6 +236,7 @@ Partial Public Class frmSalesNew
             RsTemp.Close()
 
         Catch ex As Exception
+            If RsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then RsTemp.Close()
             s3GBCode.cMsgBoxOK("Ok", "There was an Error retrieving the Order Information.", "Error", False, False)
         End Try
     End Sub
