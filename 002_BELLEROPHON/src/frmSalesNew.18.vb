@@ -5,8 +5,9 @@ Partial Public Class frmSalesNew
     Inherits System.Windows.Forms.Form
 
     Private Sub GetOrderItems()
+        Dim myRS As New ADODB.Recordset
         Try
-            Dim myRS As New ADODB.Recordset, strSQL As String = ""
+            Dim strSQL As String = ""
             Dim myPrice As Double, myPO As String
             ' Exploded lines are left out, and a NULL sEXPLODED counts as not exploded. Sorting by
             ' SYSID gives both lists the same row order.
@@ -136,6 +137,7 @@ Partial Public Class frmSalesNew
             End If
             myRS.Close()
         Catch ex As Exception
+            If myRS.State = ADODB.ObjectStateEnum.adStateOpen Then myRS.Close()
             s3GBCode.cMsgBoxOK("Ok", "There was an Error retrieving the Order Items.", "Error", False, False)
         End Try
     End Sub
@@ -152,6 +154,7 @@ Partial Public Class frmSalesNew
         myCmd.CommandText = strSQL
         myCmd.Parameters.Append(myCmd.CreateParameter("ORDDETID", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 50, myOrdDetID))
         rsGet.Open(myCmd, , ADODB.CursorTypeEnum.adOpenStatic)
+        Try
         If rsGet.RecordCount > 0 Then
             rsGet.MoveFirst()
             Do While Not rsGet.EOF
@@ -165,7 +168,9 @@ Partial Public Class frmSalesNew
             ' Strips the trailing comma left by the loop.
             sPOs = Mid(sPOs, 1, Len(sPOs) - 1)
         End If
-        rsGet.Close()
+        Finally
+            rsGet.Close()
+        End Try
         Return sPOs
     End Function
     Private Sub GetOrderPricing()
