@@ -224,6 +224,8 @@ Partial Public Class frmSalesNew
                 cMsgBoxOK("OK", "A lot of Sales Orders have been found. Please try entering a more exact PO number.", "Many Matches Found", True, True)
                 Exit Sub
             End If
+            cMsgBoxOK("OK", ex.Message, "Error", True, True)
+            Exit Sub
         End Try
 
         dgOrders.DataSource = ds
