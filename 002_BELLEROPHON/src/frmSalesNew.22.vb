@@ -2,6 +2,8 @@ Partial Public Class frmSalesNew
     Inherits System.Windows.Forms.Form
 
     Private Sub ExplodeHandles(ByVal myOrdNo As String)
+        Dim rsHandle As New ADODB.Recordset
+        Dim rsList As New ADODB.Recordset
         Try
             Cursor.Current = Cursors.WaitCursor
             'Purpose: To re-explode handles that need exploding but that for some reason didn't when first added to the sales order
@@ -11,8 +13,6 @@ Partial Public Class frmSalesNew
             Dim lDfltRngID As Long = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim lstHoldList As New ListBox
             Dim sSQL As String = ""
-            Dim rsHandle As New ADODB.Recordset
-            Dim rsList As New ADODB.Recordset
             Dim lHndlID As Long = 0
             Dim strDrawer As String
             Dim strHandle As String
@@ -58,7 +58,7 @@ Partial Public Class frmSalesNew
 
                         rsList.Open(sSQL, myDad.myConnection, 1, -1)
                         If rsList.RecordCount > 0 Then
-                            If rsList.Fields("sTYPECODE").Value = 2 Or rsList.Fields("sTYPECODE").Value = 3 Then
+                            If FixNullInt(rsList.Fields("sTYPECODE").Value) = 2 Or FixNullInt(rsList.Fields("sTYPECODE").Value) = 3 Then
                                 If strHandle = 0 Then
                                     strHandle = GetID("sDEFHANDLE", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 End If
@@ -77,7 +77,7 @@ Partial Public Class frmSalesNew
 
                                     lBomHand = GetID("bHANDING", "s3BILLOFMATERIALS", "bSTOCKID= " & rsHandle.Fields("sITEM").Value.ToString & " AND bCHILD=" & rsList.Fields("bCHILD").Value.ToString)
                                     strHandCode = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & lBomHand.ToString)
-                                    If strHandCode = "" Then strHandCode = rsHandle.Fields("hCODE").Value
+                                    If strHandCode = "" Then strHandCode = FixNull(rsHandle.Fields("hCODE").Value)
 
                                     strWhich = WhichHandle(FixNull(strHandCode))
 
@@ -136,6 +136,8 @@ Partial Public Class frmSalesNew
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            If rsList.State = ADODB.ObjectStateEnum.adStateOpen Then rsList.Close()
+            If rsHandle.State = ADODB.ObjectStateEnum.adStateOpen Then rsHandle.Close()
             cMsgBoxOK("Ok", "There was an Error Trying to Re-Explode the Handles. Please contact I.T. for further assistance.", "Error", False, False)
 
         End Try
@@ -156,6 +158,7 @@ Partial Public Class frmSalesNew
         If rsCheck.RecordCount > 0 Then
             CheckRecordExists = True
         End If
+        rsCheck.Close()
 
     End Function
 
