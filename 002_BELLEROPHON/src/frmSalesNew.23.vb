@@ -310,7 +310,7 @@ Partial Public Class frmSalesNew
                             ' The range name is the text before the first "(", upper-cased and
                             ' trimmed. For example, "ABC (x)" gives "ABC".
                             iInStr = InStr(sPlanitItem.RANGE, "(", CompareMethod.Text)
-                            strRange = Trim(Strings.Left(UCase(sPlanitItem.RANGE), iInStr - 1))
+                            strRange = Trim(Strings.Left(UCase(sPlanitItem.RANGE), If(iInStr > 0, iInStr - 1, Len(sPlanitItem.RANGE))))
                             ' Quotes are doubled for the SQL literal. Only ranges flagged
                             ' available match, so a withdrawn range stops the import.
                             intRangeID = GetID("SYSID", "s3RANGES", "rRANGENAME='" & Replace(strRange, "'", "''") & "' AND rAVAILABLE='True'")
@@ -342,7 +342,7 @@ Partial Public Class frmSalesNew
                         'check carcass
                         If txtDefCarcass.Text = "" Then
                             iInStr = InStr(sPlanitItem.CARCASE, "(", CompareMethod.Text)
-                            strCarcass = Trim(Strings.Left(UCase(sPlanitItem.CARCASE), iInStr - 1))
+                            strCarcass = Trim(Strings.Left(UCase(sPlanitItem.CARCASE), If(iInStr > 0, iInStr - 1, Len(sPlanitItem.CARCASE))))
                             ' The carcass may match either a colour name or a colour code.
                             intCarcID = GetID("SYSID", "s3COLOURS", "cNAME='" & Replace(strCarcass, "'", "''") & "' OR cCODE='" & Replace(strCarcass, "'", "''") & "'")
                             If intCarcID <> 0 Then
@@ -373,7 +373,7 @@ Partial Public Class frmSalesNew
                         iInStr = InStr(sPlanitItem.TRIM, " ", CompareMethod.Text)
                         sItemHand = UCase(sPlanitItem.TRIM)
                         If sItemHand <> "" Then
-                            sItemHand = Trim(Strings.Left(UCase(sPlanitItem.TRIM), iInStr - 1))
+                            sItemHand = Trim(Strings.Left(UCase(sPlanitItem.TRIM), If(iInStr > 0, iInStr - 1, Len(sPlanitItem.TRIM))))
                         End If
                         intItemHandleID = GetID("SYSID", "s3STOCKDESCRIPTION", "sOURCODE='" & Replace(sItemHand, "'", "''") & "'")
                         ' An unknown handle is not an error. The import carries on and items get
@@ -446,6 +446,7 @@ Partial Public Class frmSalesNew
                                         intItemID = 0
                                     End If
                                     If sPlanitItem.ITEMS(s).HANDING <> "" Then
+                                        sHanding = "U"
                                         If sPlanitItem.ITEMS(s).HANDING.ToUpper = "LEFT" Then sHanding = "L"
                                         If sPlanitItem.ITEMS(s).HANDING.ToUpper = "RIGHT" Then sHanding = "R"
                                     Else
@@ -543,6 +544,7 @@ Partial Public Class frmSalesNew
                 End If
 
             Catch ex As Exception
+                btnImport.Enabled = True
                 cMsgBoxOK("Ok", "Error with Import. Import Aborted.", "Error", False, False)
             End Try
 
