@@ -276,10 +276,11 @@ Partial Public Class frmSalesNew
                 End If
             Else
                 iRangeName = ShowLookUp(sSelect, "Range Name,ID", txtDefRange)
-                ' VB's And does not short-circuit, so checkOrderRanges runs even when the lookup
-                ' returned 0. When the new default is accepted, the item range and carcass are
-                ' copied from it, so the next line starts with the order defaults.
-                If Not iRangeName = 0 And Not checkOrderRanges(iRangeName, iOrdNo) Then
+                ' VB's And does not short-circuit, so checkOrderRanges runs even when nothing was
+                ' picked (0, or -666 from a closed picker); neither changes the range or warns. When
+                ' the new default is accepted, the item range and carcass are copied from it, so the
+                ' next line starts with the order defaults.
+                If iRangeName > 0 And Not checkOrderRanges(iRangeName, iOrdNo) Then
 
                     'Default Range
                     iDefRangeID = iRangeName
@@ -298,7 +299,7 @@ Partial Public Class frmSalesNew
                     iItemCarcassID = iDefCarcassID
                     ' Item Carcass Name
                     txtItemCarcass.Text = txtDefCarcass.Text
-                Else
+                ElseIf iRangeName > 0 Then
                     s3GBCode.cMsgBoxOK("OK", "Items of another catalogue are on this order so you cannot change the default range.", "Default Range Change Prevented", True, True)
                     ' Puts the order's saved default range name back into the box.
                     iDefRangeID = GetID("sDEFRANGE", "s3ORDERINFO", "sORDERID=" & iOrdNo)
@@ -430,6 +431,8 @@ Partial Public Class frmSalesNew
 
             End If
         Catch ex As Exception
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Function
 
