@@ -63,6 +63,7 @@ Partial Public Class frmSalesNew
             cSQL = "SELECT * FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID=" & iOutletID.ToString
         End If
         myRecSet.Open(cSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+        Try
         ' SET DISCOUNT PRICE AS CUSTOMER'S BASE DISCOUNT %
         newPrice = myList / 100 * hasDisc
         newPrice = myList - newPrice
@@ -77,7 +78,7 @@ Partial Public Class frmSalesNew
                 cSQL = "SELECT     COUNT(SYSCUSTOMERDISCOUNTS) "
                 cSQL &= " FROM         agCUSTOMERRANGEDISCOUNTS "
                 cSQL &= " WHERE SYSCUSTOMERDISCOUNTS = " & myRecSet.Fields("SYSID").Value
-                Dim nRangeCom As New OleDbCommand(cSQL, myDad.myOleConnection)
+                Using nRangeCom As New OleDbCommand(cSQL, myDad.myOleConnection)
                 If FixNullInt(nRangeCom.ExecuteScalar) > 0 Then
                     cSQL = "SELECT     COUNT(SYSCUSTOMERDISCOUNTS) "
                     cSQL &= " FROM         agCUSTOMERRANGEDISCOUNTS "
@@ -92,11 +93,12 @@ Partial Public Class frmSalesNew
                 Else
                     ItemRanOk = True
                 End If
+                End Using
                 ' CHECK START DATE =========================================
                 If myRecSet.Fields("cDISCOUNTSTARTDATE").Value Is System.DBNull.Value = True Then
                     startPeriod = True
                 Else
-                    If myRecSet.Fields("cDISCOUNTSTARTDATE").Value <= Now And myRecSet.Fields("cDISCOUNTENDDATE").Value >= Now Then
+                    If myRecSet.Fields("cDISCOUNTSTARTDATE").Value <= Now And (myRecSet.Fields("cDISCOUNTENDDATE").Value Is System.DBNull.Value OrElse myRecSet.Fields("cDISCOUNTENDDATE").Value >= Today) Then
                         startPeriod = True
                     End If
                 End If
@@ -143,7 +145,10 @@ Partial Public Class frmSalesNew
         Else
             newPrice = 0
         End If
-        myRecSet.Close()
+        Finally
+            If myRecSet2.State = ObjectStateEnum.adStateOpen Then myRecSet2.Close()
+            If myRecSet.State = ObjectStateEnum.adStateOpen Then myRecSet.Close()
+        End Try
         If bFoundDisc = False Then newPrice = 0
         GetItemDiscount = newPrice
     End Function
