@@ -341,7 +341,7 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
             Me.txtInvTot.Text = Format(rInvTot, "0.00")
 
             If bCalcPrices = False Then
-                If FixNullBool(RsInfo.Fields("sOVERIDE").Value) = True Then
+                If RsInfo.RecordCount > 0 AndAlso FixNullBool(RsInfo.Fields("sOVERIDE").Value) = True Then
                     ' When the override is on, the VAT box shows 0.00 while the override amount
                     ' itself is added into the gross total below. The override figure appears in
                     ' txtOverrideVAT.
@@ -350,7 +350,7 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
                     Me.txtInvVAT.Text = Format(rVAT, "0.00")
                 End If
             Else
-                If FixNullBool(RsInfo.Fields("sOVERIDE").Value) = True Then
+                If RsInfo.RecordCount > 0 AndAlso FixNullBool(RsInfo.Fields("sOVERIDE").Value) = True Then
                     Me.txtInvVAT.Text = "0.00"
                 Else
                     Me.txtInvVAT.Text = Format(rVAT, "0.00")
@@ -379,6 +379,9 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
         Catch ex As Exception
             ' Any failure, including non-numeric text in txtTotList or txtTotDisc, ends here. The
             ' boxes keep whatever was set before the error.
+            If RsInfo IsNot Nothing AndAlso RsInfo.State = ObjectStateEnum.adStateOpen Then
+                RsInfo.Close()
+            End If
             cMsgBoxOK("Ok", "There was an Error Generating the Invoice Values.", "Error", False, False)
         End Try
 
