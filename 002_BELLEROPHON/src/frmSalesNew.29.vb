@@ -201,8 +201,8 @@ Partial Public Class frmSalesNew
                                 If lblCustType.Text = "S" Or lblCustType.Text = "D" Then
                                     If txtLevel2.Text = "DISPLAY" And txtLevel3.Text = "NORMAL" Then
                                         'standard order type.....
+                                        Dim myRS As New Recordset
                                         Try
-                                            Dim myRS As New Recordset
                                             Dim sEmailAdd As String = ""
                                             Dim sSQL As String = ""
                                             Dim bodyText As String = ""
@@ -232,6 +232,10 @@ Partial Public Class frmSalesNew
                                             End If
                                         Catch ex As Exception
 
+                                        Finally
+                                            If myRS.State <> ObjectStateEnum.adStateClosed Then
+                                                myRS.Close()
+                                            End If
                                         End Try
                                     End If
                                 End If
@@ -553,13 +557,19 @@ Partial Public Class frmSalesNew
         ' the outer joins.
         mySQL = mySQL & "WHERE (s3ORDERDETAIL.sORDERID = " & myOrdNo & ") AND (s3STOCKTYPES.sTYPECODE = 14)"
         myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified, -1)
-        If myRS.RecordCount > 0 Then
-            myRS.MoveFirst()
-            Do While myRS.EOF = False
-                UpdateData("s3ORDERDETAIL", "sWTOPORD", "'True'", "SYSID=" & myRS("SYSID").Value.ToString)
-                myRS.MoveNext()
-            Loop
-        End If
+        Try
+            If myRS.RecordCount > 0 Then
+                myRS.MoveFirst()
+                Do While myRS.EOF = False
+                    UpdateData("s3ORDERDETAIL", "sWTOPORD", "'True'", "SYSID=" & myRS("SYSID").Value.ToString)
+                    myRS.MoveNext()
+                Loop
+            End If
+        Finally
+            If myRS.State <> ObjectStateEnum.adStateClosed Then
+                myRS.Close()
+            End If
+        End Try
 
         Dim myPro As String
         ' Progress moves to IBAY even when no line matched.
