@@ -4,14 +4,14 @@ Partial Public Class frmSalesNew
     Private Sub ExplodeItems(ByVal myOrdNo As String)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Dim myConfID As Long
+        Dim rs As New Recordset
+        Dim rs2 As New Recordset
         Try
             UpdateData("s3ORDERS", "EXPLODED", "'True'", "SYSID=" & myOrdNo)
             myConfID = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim i As Short, myL As New System.Windows.Forms.ListBox
             Dim myI As Long
             Dim mySql As String = ""
-            Dim rs As New Recordset
-            Dim rs2 As New Recordset
             i = 0
             myI = 0
             mySql = "SELECT *,s3ORDERHANDING.hCODE,s3ORDERDETAIL.SYSID AS ITEMID FROM s3ORDERDETAIL LEFT OUTER JOIN s3ORDERHANDING ON s3ORDERDETAIL.sHANDING = s3ORDERHANDING.SYSID "
@@ -48,7 +48,7 @@ Partial Public Class frmSalesNew
                         rs2.Open(mySql, myDad.myConnection, 1, -1)
                         If rs2.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs2.Fields("bSTOCKID").Value.ToString, rs2.Fields("sRANGEID").Value.ToString, rs.Fields("sCARCASS").Value.ToString, rs2.Fields("BOMQTY").Value.ToString, rs.Fields("ITEMID").Value.ToString, GetBOMHanding(rs.Fields("sITEM").Value.ToString, myL.Items(i).ToString))
-                            If rs2.Fields("sTYPECODE").Value = 2 Or rs2.Fields("sTYPECODE").Value = 3 Then
+                            If s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 2 Or s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 3 Then
                                 If myHandle = 0 Then myHandle = GetID("sDEFHANDLE", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 If myDrawer = 0 Then myDrawer = GetID("sDEFDRAWER", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 If myHandle = 0 Then myHandle = myDrawer
@@ -58,7 +58,7 @@ Partial Public Class frmSalesNew
                                     ' First: find our handling
                                     Dim myBOMHand As Long = GetID("bHANDING", "s3BILLOFMATERIALS", "bSTOCKID= " & rs.Fields("sITEM").Value.ToString & " AND bCHILD=" & rs2.Fields("bCHILD").Value.ToString)
                                     Dim myHand As String = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & myBOMHand.ToString)
-                                    If myHand = "" Then myHand = rs.Fields("hCODE").Value
+                                    If myHand = "" Then myHand = s3GBCode.FixNull(rs.Fields("hCODE").Value)
                                     ' Second: find out if handle or draw
                                     Dim myWhichHand As String = WhichHandle(s3GBCode.FixNull(myHand))
                                     If myWhichHand = "DOOR" Then
@@ -96,6 +96,9 @@ Partial Public Class frmSalesNew
             rs.Close()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error Exploding the Boughtin Items. Please contact I.T. for further assistance.", "Error", False, False)
+        Finally
+            If rs2.State <> ObjectStateEnum.adStateClosed Then rs2.Close()
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
         End Try
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -103,14 +106,14 @@ Partial Public Class frmSalesNew
     Private Sub ExplodeItems1(ByVal myOrdNo As String)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Dim myConfID As Long
+        Dim rs As New Recordset
+        Dim rs2 As New Recordset
         Try
             UpdateData("s3ORDERS", "EXPLODED", "'True'", "SYSID=" & myOrdNo)
             myConfID = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim i As Short, myL As New System.Windows.Forms.ListView
             Dim myI As Long
             Dim mySql As String = ""
-            Dim rs As New Recordset
-            Dim rs2 As New Recordset
             i = 0
             myI = 0
             mySql = "SELECT *,s3ORDERHANDING.hCODE,s3ORDERDETAIL.SYSID AS ITEMID FROM s3ORDERDETAIL LEFT OUTER JOIN s3ORDERHANDING ON s3ORDERDETAIL.sHANDING = s3ORDERHANDING.SYSID "
@@ -147,7 +150,7 @@ Partial Public Class frmSalesNew
                         rs2.Open(mySql, myDad.myConnection, 1, -1)
                         If rs2.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs2.Fields("bSTOCKID").Value.ToString, rs2.Fields("sRANGEID").Value.ToString, rs.Fields("sCARCASS").Value.ToString, rs2.Fields("BOMQTY").Value.ToString, rs.Fields("ITEMID").Value.ToString, GetBOMHanding(rs.Fields("sITEM").Value.ToString, myL.Items(i).SubItems(0).Text))
-                            If rs2.Fields("sTYPECODE").Value = 2 Or rs2.Fields("sTYPECODE").Value = 3 Then
+                            If s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 2 Or s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 3 Then
                                 If myHandle = 0 Then myHandle = GetID("sDEFHANDLE", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 If myDrawer = 0 Then myDrawer = GetID("sDEFDRAWER", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 If myHandle = 0 Then myHandle = myDrawer
@@ -157,7 +160,7 @@ Partial Public Class frmSalesNew
                                     ' First: find our handling
                                     Dim myBOMHand As Long = GetID("bHANDING", "s3BILLOFMATERIALS", "SYSID= " & myL.Items(i).SubItems(1).Text)
                                     Dim myHand As String = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & myBOMHand.ToString)
-                                    If myHand = "" Then myHand = rs.Fields("hCODE").Value
+                                    If myHand = "" Then myHand = s3GBCode.FixNull(rs.Fields("hCODE").Value)
                                     ' Second: find out if handle or draw
                                     Dim myWhichHand As String = WhichHandle(s3GBCode.FixNull(myHand))
                                     If myWhichHand = "DOOR" Then
@@ -195,6 +198,9 @@ Partial Public Class frmSalesNew
             rs.Close()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "There was an Error Exploding the Boughtin Items. Please contact I.T. for further assistance.", "Error", False, False)
+        Finally
+            If rs2.State <> ObjectStateEnum.adStateClosed Then rs2.Close()
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
         End Try
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
