@@ -147,6 +147,7 @@ Partial Public Class frmSalesNew
         Dim lOrderStatus As Long = 0
         Dim strCustomerType As String = ""
         Dim strEmailAddr As String = ""
+        Dim strEndUserAddr As String = ""
 
         ' Try to delete the Acknowledgement file if it exists
         Try
@@ -214,6 +215,8 @@ Partial Public Class frmSalesNew
                     ' -1 and the email would never be read. Only the first row's EMAIL is used.
                     rsTemp.Open(strSQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, -1)
                     If rsTemp.RecordCount > 0 Then strEmailAddr = s3GBCode.FixNull(rsTemp.Fields("EMAIL").Value)
+                    rsTemp.Close()
+                    strEndUserAddr = strEmailAddr
                     If chkboxEmailAck.Checked = True Then
                         If strEmailAddr = "" Then
                             bError = True
@@ -268,10 +271,10 @@ Partial Public Class frmSalesNew
             Cursor.Current = Cursors.WaitCursor
             Dim bReportError As Boolean = False
 
-            Dim RPTView As frmCRView
-            Dim RPTViewInv As frmCRView
+            Dim RPTView As frmCRView = Nothing
+            Dim RPTViewInv As frmCRView = Nothing
+            Dim crInvRPT, crColRPT As ReportDocument
             Try
-                Dim crInvRPT, crColRPT As ReportDocument
                 crColRPT = Nothing
                 crInvRPT = Nothing
 
@@ -386,12 +389,12 @@ Partial Public Class frmSalesNew
                         End If
                     End If
                     If chkboxEmailEndUser.Checked = True Then
-                        If strEmailAddr <> "" Then
+                        If strEndUserAddr <> "" Then
                             Try
                                 crInvRPT.ExportToDisk(ExportFormatType.PortableDocFormat, s3GBCode.cnstFILEPATH & "ORDACK" & iOrdNo & ".pdf")
                                 Dim fsEmailFilePath As New System.Net.Mail.Attachment(s3GBCode.cnstFILEPATH & "ORDACK" & iOrdNo & ".pdf")
-                                s3GBCode.SendEmail(s3GBCode.cnstOrdersEmail, strEmailAddr, "Order Acknowledgement for SO" & iOrdNo, "Please do not reply to this email." & vbCrLf & vbCrLf & "Please find attached an Order Acknowledgement for SO" & iOrdNo & " in PDF format.", False, fsEmailFilePath, "")
-                                s3GBCode.cMsgBoxOK("Ok", "Email sent to " & strEmailAddr, "Done", False, False)
+                                s3GBCode.SendEmail(s3GBCode.cnstOrdersEmail, strEndUserAddr, "Order Acknowledgement for SO" & iOrdNo, "Please do not reply to this email." & vbCrLf & vbCrLf & "Please find attached an Order Acknowledgement for SO" & iOrdNo & " in PDF format.", False, fsEmailFilePath, "")
+                                s3GBCode.cMsgBoxOK("Ok", "Email sent to " & strEndUserAddr, "Done", False, False)
                                 RecChange("Emailed the Order Acknowledgement to the End User.")
                             Catch exp As Exception
                                 s3GBCode.cMsgBoxOK("Ok", "Cannot Send at this time as a Previous Acknowledgement is being sent. Please wait a few moments and try again.", "Busy", False, False)
@@ -406,8 +409,8 @@ Partial Public Class frmSalesNew
                         ' after the acknowledgement.
                         If chkCollection.Checked = True Then
                             RPTViewInv.crRPT.PrintReport()
-                            RecChange("Printed the Order Acknowledgement.")
                         End If
+                        RecChange("Printed the Order Acknowledgement.")
                     End If
                 Else
                     s3GBCode.cMsgBoxOK("Ok", "No Report Exists for Customer Type '" & strCustomerType & "'", "Customer Type Problem", False, False)
@@ -417,6 +420,17 @@ Partial Public Class frmSalesNew
             Catch exp As Exception
                 Cursor.Current = Cursors.Default
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Generating the Order Acknowledgement.", "Error", False, False)
+            Finally
+                If RPTView IsNot Nothing Then RPTView.Dispose()
+                If RPTViewInv IsNot Nothing Then RPTViewInv.Dispose()
+                If crInvRPT IsNot Nothing Then
+                    crInvRPT.Close()
+                    crInvRPT.Dispose()
+                End If
+                If crColRPT IsNot Nothing Then
+                    crColRPT.Close()
+                    crColRPT.Dispose()
+                End If
             End Try
             Cursor.Current = Cursors.Default
             btnAck.Enabled = True
