@@ -54,6 +54,11 @@ Namespace ADODB
         adStateOpen = 1
     End Enum
 
+    Public Enum EditModeEnum
+        adEditNone = 0
+        adEditInProgress = 1
+    End Enum
+
     Public Enum CursorLocationEnum
         adUseClient = 3
     End Enum
@@ -492,6 +497,17 @@ Namespace ADODB
             changed.Clear()
         End Sub
 
+        ' fields set on the current row and not yet saved
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                Return If(changed.Count > 0, EditModeEnum.adEditInProgress, EditModeEnum.adEditNone)
+            End Get
+        End Property
+
+        Public Sub CancelUpdate()
+            changed.Clear()
+        End Sub
+
         ' moving off a row saves the fields set on it, as ADO does
         Private Sub Leave()
             If changed.Count > 0 Then Update()
@@ -537,6 +553,12 @@ Namespace ADODB
             If data IsNot Nothing Then Throw Err("Operation is not allowed when the object is open.")
             data = New MemoryStream()
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(data Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
 
         Public Sub Close()
             Buffer().Dispose()

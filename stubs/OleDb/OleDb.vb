@@ -175,6 +175,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataReader
+        Implements IDisposable
         Private ReadOnly r As NpgsqlDataReader
         Private ReadOnly session As NpgsqlConnection
         Private ReadOnly sql As String
@@ -240,8 +241,18 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Public ReadOnly Property RecordsAffected As Integer
+            Get
+                Return r.RecordsAffected
+            End Get
+        End Property
+
         Public Sub Close()
             r.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
