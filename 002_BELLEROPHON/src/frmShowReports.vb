@@ -435,8 +435,17 @@ Public Class frmShowReports
 
     Private Sub xtcReports_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles xtcReports.DoubleClick
         ' Indexes 0 and 1 are the two fixed screens. Only report tabs added by RunReport close on
-        ' double-click.
+        ' double-click, and the report each one shows is closed with it.
         If xtcReports.SelectedTabPageIndex > 1 Then
+            For Each ctl As Control In xtcReports.SelectedTabPage.Controls
+                Dim rv As CrystalDecisions.Windows.Forms.CrystalReportViewer = TryCast(ctl, CrystalDecisions.Windows.Forms.CrystalReportViewer)
+                If rv IsNot Nothing AndAlso TypeOf rv.ReportSource Is CrystalDecisions.CrystalReports.Engine.ReportDocument Then
+                    Dim rd As CrystalDecisions.CrystalReports.Engine.ReportDocument = DirectCast(rv.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                    rv.ReportSource = Nothing
+                    rd.Close()
+                    rd.Dispose()
+                End If
+            Next
             xtcReports.SelectedTabPage.Dispose()
         End If
     End Sub
