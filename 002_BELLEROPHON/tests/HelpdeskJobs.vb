@@ -209,6 +209,38 @@ Public Class HelpdeskJobs
         End Try
     End Sub
 
+    ' Report Store gives a report group the ticked reports: with one of them in the group already,
+    ' the other is added and unticked, and only the one left ticked is said to be not added.
+    <Fact>
+    Public Sub ReportStoreUnticksTheReportsItAddsToAGroup()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "HelpdeskJobs " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
+        Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
+        For Each name In {"Open jobs", "Closed jobs"}
+            Dim report = IO.Path.Combine(folder, name & ".rpt")
+            IO.File.WriteAllText(report, name)
+            Assert.Empty(s.WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
+            IO.File.Delete(report)
+        Next
+        s.Boxes.Run(Sub() store.xtcReports.SelectedTabPage = store.xtpRepGroups)
+        store.btnCreateGroup.Text = "Job reports"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() press.Invoke(store.btnCreateGroup, {store.btnCreateGroup.Properties.Buttons(0)}))
+        store.gvReportGroups.FocusedRowHandle = RowOf(store.gvReportGroups, "Group Name", "Job reports")
+        s.Boxes.Run(Sub() store.XtraTabControl1.SelectedTabPage = store.XtraTabPage2)
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick", True)
+        Assert.Empty(s.Saying(Sub() store.btnAssignRepsToGroup.PerformClick()))
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick", True)
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Closed jobs"), "Tick", True)
+        Assert.Equal({"The remaining ticked reports were not added as they are already assigned to the group or they are classified as 'System Reports'."},
+                     s.Saying(Sub() store.btnAssignRepsToGroup.PerformClick()))
+        Assert.False(CBool(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Closed jobs"), "Tick")))
+        Assert.True(CBool(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick")))
+        Assert.Equal(2, store.gvRepsInGroup.RowCount)
+    End Sub
+
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and
     ' listed; with no mail server set up the program says the emails could not be sent.
     <Fact>

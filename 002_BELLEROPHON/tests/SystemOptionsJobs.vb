@@ -349,6 +349,21 @@ Public Class SystemOptionsJobs
         Assert.Equal(1, f.gvReportGroups.RowCount)
     End Sub
 
+    ' Report Store's Remove Duplicate Suppliers first backs the supplier links up under the
+    ' minute's name; run again within that minute, the backup fails: the screen says so, and its
+    ' Convert button is left usable.
+    <Fact>
+    Public Sub ReportStoreRemoveDuplicateSuppliersRunTwiceInAMinute()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmReportStore1)(m, m.bbiRepStore)
+        If Now.Second > 50 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnRemDupSuppliers)))
+        Assert.Equal("Done. 0 products in ranges, 0 records removed. 0 errors.", f.lblStat.Text)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnRemDupSuppliers)))
+        Assert.StartsWith("Backup failed: ", f.lblStat.Text)
+        Assert.True(f.SimpleButton3.Enabled)
+    End Sub
+
     ' Users (which this edition hides) starts a user for a staff member without one, suggesting a
     ' user name from their name. (Its Access Level list has no levels to pick: the screen fills none.)
     <Fact>
