@@ -257,6 +257,7 @@ Partial Public Class frmSalesNew
         Catch ex As System.Exception
 
         End Try
+        If Not bFound Then WhichRoute = 0
 
     End Function
     Private Function WhichRoutes1(ByVal Eastings As Integer, ByVal Northings As Integer, ByVal myDate As Date) As String
@@ -407,8 +408,8 @@ Partial Public Class frmSalesNew
     ''' </summary>
     Private Function GetCUTDAY(ByVal sORDER As String) As Integer
         Dim iDayofWeek As Integer = 0
+        Dim oRs As ADODB.Recordset = Nothing, oRs1 As ADODB.Recordset = Nothing
         Try
-            Dim oRs, oRs1 As ADODB.Recordset
 
             oRs = GetData("s3ORDERDETAIL", "*", "sORDERID=" & sORDER)
 
@@ -436,6 +437,9 @@ Partial Public Class frmSalesNew
         Catch ex As System.Exception
 
 
+        Finally
+            If oRs1 IsNot Nothing AndAlso (oRs1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then oRs1.Close()
+            If oRs IsNot Nothing AndAlso (oRs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then oRs.Close()
         End Try
         Return iDayofWeek
 
