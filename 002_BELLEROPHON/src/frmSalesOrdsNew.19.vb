@@ -62,7 +62,7 @@ Partial Public Class frmSalesOrdsNew
                         rs.Open(myQuery, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If rs.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs.Fields("bSTOCKID").Value.ToString, rs.Fields("sRANGEID").Value.ToString, rs2.Fields("sCARCASS").Value.ToString, rs.Fields("BOMQTY").Value.ToString, rs2.Fields("ITEMID").Value.ToString, GetBOMHanding(rs2.Fields("sITEM").Value.ToString, myParts.Items.Item(intThisItem).SubItems(0).Text))
-                            If rs.Fields("sTYPECODE").Value = 2 Or rs.Fields("sTYPECODE").Value = 3 Then
+                            If FixNullInt(rs.Fields("sTYPECODE").Value) = 2 Or FixNullInt(rs.Fields("sTYPECODE").Value) = 3 Then
                                 If myParentDHandle = 0 Then
                                     myParentDHandle = GetID("sDEFHANDLE", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 End If
@@ -81,7 +81,7 @@ Partial Public Class frmSalesOrdsNew
                                     Dim myWhichHandle As String
                                     Dim myHand As String
                                     myHand = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & myHanding.ToString)
-                                    If myHand = "" Then myHand = rs2.Fields("hCODE").Value
+                                    If myHand = "" Then myHand = FixNull(rs2.Fields("hCODE").Value)
                                     Dim sUsed As String
                                     myWhichHandle = WhichHandle(FixNull(myHand))
                                     If myWhichHandle = "DOOR" Then
