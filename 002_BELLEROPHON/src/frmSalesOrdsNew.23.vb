@@ -66,7 +66,7 @@ Partial Public Class frmSalesOrdsNew
                         rsBOMItems.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If rsBOMItems.RecordCount > 0 Then
                             'get the handing from the original order row....defaults to that.....(cabinet)
-                            If rsBOMItems.Fields("sTYPECODE").Value = 2 Or rsBOMItems.Fields("sTYPECODE").Value = 3 Then
+                            If FixNullInt(rsBOMItems.Fields("sTYPECODE").Value) = 2 Or FixNullInt(rsBOMItems.Fields("sTYPECODE").Value) = 3 Then
                                 If sHandle = 0 Then
                                     sHandle = GetID("sDEFHANDLE", "s3ORDERINFO", "sORDERID=" & myOrdNo)
                                 End If
@@ -87,7 +87,7 @@ Partial Public Class frmSalesOrdsNew
                                     'get modified cabinet handles first
                                     Dim iBOMHanding As String = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & iBomHandle.ToString)
                                     If iBOMHanding = "" Then
-                                        iBOMHanding = rsBOMS.Fields("hCODE").Value
+                                        iBOMHanding = FixNull(rsBOMS.Fields("hCODE").Value)
                                     End If
                                     Dim handleType As String = WhichHandle(FixNull(iBOMHanding))
                                     If handleType = "DOOR" Then
