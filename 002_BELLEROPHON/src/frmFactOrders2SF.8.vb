@@ -86,7 +86,7 @@ Partial Public Class frmFactOrders2SF
 
                             ' Only the first BOM row returned is inspected. Type codes 2 and 3 are
                             ' the same ones IsDoorPO tests.
-                            If rsBOM.Fields("sTYPECODE").Value = 2 Or rsBOM.Fields("sTYPECODE").Value = 3 Then
+                            If FixNullInt(rsBOM.Fields("sTYPECODE").Value) = 2 Or FixNullInt(rsBOM.Fields("sTYPECODE").Value) = 3 Then
 
                                 ' Fallback order for the handle and drawer: the line's own value,
                                 ' then the order's defaults in s3ORDERINFO, then each copies the
