@@ -240,7 +240,7 @@ Partial Public Class frmFactOrders2SF
                             AddExplodedItem(myOrdNo, handsRS.Fields("bCHILD").Value.ToString, handsRS.Fields("sRANGEID").Value.ToString, _
                             orditemRS.Fields("sCARCASS").Value.ToString, handsRS.Fields("BOMQTY").Value.ToString, orditemRS.Fields("ITEMID").Value.ToString, GetBOMHanding(orditemRS.Fields("sITEM").Value.ToString, myList.Items(i).SubItems(0).Text))
 
-                            If handsRS.Fields("sTYPECODE").Value = 2 Or handsRS.Fields("sTYPECODE").Value = 3 Then '-- is handle
+                            If FixNullInt(handsRS.Fields("sTYPECODE").Value) = 2 Or FixNullInt(handsRS.Fields("sTYPECODE").Value) = 3 Then '-- is handle
                                 '-- if default code, then needs to be listed by code ****
                                 If myH = 0 Then
                                     'get default codes
