@@ -906,6 +906,76 @@ Public Class FinanceJobs
         Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
     End Sub
 
+    ' Sales Orders > New Order: the default range "..." shut by its Close button, nothing picked,
+    ' says nothing and keeps the range and colour the order has; Update Order Info keeps them.
+    <Fact>
+    Public Sub SalesOrdersKeepsTheDefaultRangeWhenItsLookUpIsClosed()
+        NewCustomer("Pine Homes")
+        Dim f = KeyOrder("Pine Homes", "Kitchen 11")
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Dim n = s.Boxes.Said.Count
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btClose.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            s.Boxes.Run(Sub() f.btnLUDefRange.PerformClick())
+        Finally
+            t.Stop()
+        End Try
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"Shaker", "Ivory"}, {f.txtDefRange.Text, f.txtDefCarcass.Text})
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+        Dim rs = s.Sql("SELECT sDEFRANGE, sDEFCARC FROM s3ORDERINFO WHERE sORDERID = ?", ord)
+        Assert.Equal({"930004", "930005"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' A discount the customer has in Customers > Discounts (10% on product type 1, its time limit
+    ' ticked, from today to today) prices the order's lines keyed today: 10 off the list 100.
+    <Fact>
+    Public Sub SalesOrdersPricesALineWithTheCustomersDiscountOnItsLastDay()
+        Dim c = NewCustomer("Moss Kitchens")
+        Dim page = c.tcCustomers.SelectedTab
+        c.tcCustomers.SelectedTab = c.tpCustDisc
+        c.txtDisc.Text = "10"
+        c.chkboxProdType.Checked = True
+        s.Boxes.Run(Sub() Session.Invoke(c.cboxProdType, "OnDropDown", EventArgs.Empty))
+        c.cboxProdType.SelectedItem = "1"
+        c.chkboxTimeLimit.Checked = True
+        c.dtpEndDate.Value = Today
+        c.dtpStartDate.Value = Today
+        Assert.Equal({"Add This Discount To The Customer?"}, s.Clicking(c.btnAddDisc))
+        c.tcCustomers.SelectedTab = page   ' (back to the page the next customer is keyed on)
+        Dim ord = CInt(KeyOrder("Moss Kitchens", "Kitchen 12").lblORDERNO.Text.Substring(2))
+        Dim rs = s.Sql("SELECT sLIST, sTOTALDISC FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930002)
+        Assert.Equal({100.0, 10.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
+    End Sub
+
+    ' The order screen's Acknowledgement with Print ticked (the report of the customer's type,
+    ' ORDACK-TRADE, imported in Report Store) prints it for the live order (no printer here: the
+    ' report is written to a file) and notes the print in the order's internal notes.
+    <Fact>
+    Public Sub SalesOrdersPrintsTheAcknowledgementAndNotesIt()
+        Dim ord = LiveOrder("Reed Homes", "Kitchen 13")
+        Dim rep = EnterReport("ORDACK-TRADE")
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        Assert.Equal("SO" & ord, f.lblORDERNO.Text)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        f.chkboxPrintAck.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT" & rep & ".pdf")
+        IO.File.Delete(pdf)
+        Assert.Empty(s.Clicking(f.btnAck))
+        Assert.Contains("{s3ORDERS.SYSID} = " & ord & " ", IO.File.ReadAllText(pdf))
+        Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+    End Sub
+
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
     ' assigned to the buyer picked in the staff list.
     <Fact>
