@@ -52,46 +52,13 @@ Public Class StockJobs
 
     ' A purchase order of qty of an item (found by our code; the supplier's code for it entered on Stock
     ' Records), keyed in Purchasing > New/Amend PO's to the supplier with the supplier's reference and
-    ' tomorrow as the date wanted (it refuses a time already past), authorised (Purchase Management,
+    ' tomorrow as the date wanted (it refuses a day already past), authorised (Purchase Management,
     ' Authorise PO's), then ordered as My PO's Order marks an order, its lines and the range's stock on
     ' order (ordering needs a printer, a mail server or a fax, which this machine has none of). What
     ' the screen needs of its buyer is entered as the Finance tests enter it (EnterBuyer). Gives the
     ' order's number.
     Private Function PurchaseOrder(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer, ByVal suppRef As String) As String
-        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER") = "0" Then s.EnterBuyer()
-        If s.Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
-            ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
-            ' item of each list, Save New), with what its lists need entered on System Options: a sales
-            ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
-            Dim m = s.SysMenu()
-            If s.Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
-                s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
-                Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
-                outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
-                outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
-                outlets.txtAdd1.Text = "1 Mill Lane" : outlets.txtTelNo.Text = "0123"
-                s.Boxes.Run(Sub() Session.Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
-            End If
-            s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
-            Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
-            For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
-                Dim v = lookups.GridViewTables
-                v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Table")) = row(0))
-                s.Boxes.Run(Sub() Session.Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
-                lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
-                s.Boxes.Run(Sub() Session.Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
-            Next
-            Dim c = Session.Find(Of frmCusts)(s.OpenFresh("Help Desk", "Customers"))
-            s.Boxes.Run(Sub() c.btnNew.PerformClick())
-            c.txtCustName.Text = "Stock Room"
-            c.txtCreditLimit.Text = "1000"
-            c.txtAdd1.Text = "1 Mill Lane" : c.txtAdd2.Text = "Town" : c.txtAdd3.Text = "County" : c.txtAdd4.Text = "Region"
-            c.txtPostCode.Text = "AB1 2CD" : c.txtTelno.Text = "0123456" : c.txtContactF.Text = "Ann" : c.txtContactS.Text = "Smith"
-            For Each b In {c.cboxCredCode, c.cboxStatus, c.cboxOutlet, c.cboxManagerCode, c.cboxTitle, c.cboxCustType}
-                b.SelectedIndex = 0
-            Next
-            Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
-        End If
+        EnterStockRoom()
         Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
         s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
         Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
@@ -714,6 +681,129 @@ Public Class StockJobs
                                   GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {New DataGridViewCellEventArgs(cell.ColumnIndex, 0)})
                               End Sub))
         Assert.False(CBool(f.gvItems.GetRowCellValue(0, "Pay")))
+    End Sub
+
+    ' What New/Amend PO's needs of its user (EnterBuyer, once) and the customer the orders are for.
+    Private Sub EnterStockRoom()
+        If s.Scalar("SELECT COUNT(*) FROM s3PURCHASINGPOWER") = "0" Then s.EnterBuyer()
+        If s.Scalar("SELECT COUNT(*) FROM s3CUSTOMER WHERE NAME = ?", "Stock Room") = "0" Then
+            ' the customer the order is for, saved on Help Desk > Customers (New, every box, the first
+            ' item of each list, Save New), with what its lists need entered on System Options: a sales
+            ' outlet (Sales Outlets) and a credit and a manager code (Lookup Maintenance)
+            Dim m = s.SysMenu()
+            If s.Scalar("SELECT COUNT(*) FROM s3SALESOUTLETS") = "0" Then
+                s.Boxes.Run(Sub() m.bbiSalesOutlets.PerformClick())
+                Dim outlets = Session.Find(Of frmSalesOutlets)(m.xtcSystem.SelectedTabPage)
+                outlets.txtOutletNo.Text = "1" : outlets.txtAccNo.Text = "STORE" : outlets.txtOutletName.Text = "Stores" : outlets.txtCredLimit.Text = "500"
+                outlets.cboxStatus.Text = "OK" : outlets.cboxType.Text = "System" : outlets.cboxDivision.Text = "System"
+                outlets.txtAdd1.Text = "1 Mill Lane" : outlets.txtTelNo.Text = "0123"
+                s.Boxes.Run(Sub() Session.Invoke(outlets.btnAddNew, "OnClick", EventArgs.Empty))
+            End If
+            s.Boxes.Run(Sub() m.bbiLUMaint.PerformClick())
+            Dim lookups = Session.Find(Of frmLUMaint)(m.xtcSystem.SelectedTabPage)
+            For Each row In {({"Credit Codes", "cCODE", "30D"}), ({"Manager Codes", "mSTAFFCODE", "AB"})}
+                Dim v = lookups.GridViewTables
+                v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Table")) = row(0))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnAddNew, "OnClick", EventArgs.Empty))
+                lookups.GridViewTableDetails.SetRowCellValue(lookups.GridViewTableDetails.RowCount - 1, row(1), row(2))
+                s.Boxes.Run(Sub() Session.Invoke(lookups.btnSaveNew, "OnClick", EventArgs.Empty))
+            Next
+            Dim c = Session.Find(Of frmCusts)(s.OpenFresh("Help Desk", "Customers"))
+            s.Boxes.Run(Sub() c.btnNew.PerformClick())
+            c.txtCustName.Text = "Stock Room"
+            c.txtCreditLimit.Text = "1000"
+            c.txtAdd1.Text = "1 Mill Lane" : c.txtAdd2.Text = "Town" : c.txtAdd3.Text = "County" : c.txtAdd4.Text = "Region"
+            c.txtPostCode.Text = "AB1 2CD" : c.txtTelno.Text = "0123456" : c.txtContactF.Text = "Ann" : c.txtContactS.Text = "Smith"
+            For Each b In {c.cboxCredCode, c.cboxStatus, c.cboxOutlet, c.cboxManagerCode, c.cboxTitle, c.cboxCustType}
+                b.SelectedIndex = 0
+            Next
+            Assert.Equal({"Are you sure you want to Save the New Customer Details?", "New Customer Details Saved."}, s.Saying(Sub() c.btnSave.PerformClick()))
+        End If
+    End Sub
+
+    ' Purchasing > New/Amend PO's opened afresh, keyed as PurchaseOrder keys it up to the line's
+    ' employee: the supplier, the customer, our code, the quantity, the cost centre and the account code.
+    Private Function KeyedPurchaseOrderLine(ByVal supplierName As String, ByVal code As String, ByVal qty As Integer) As frmPONew
+        EnterStockRoom()
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenFresh("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiNewAmend.PerformClick())
+        Dim f = Session.Find(Of frmPONew)(menu.xtcPurchasing.SelectedTabPage)
+        f.cboxSuppName.SelectedItem = supplierName
+        f.cboxCustName.SelectedItem = "Stock Room"
+        f.txtCode.Text = code
+        f.txtQty.Text = CStr(qty)
+        f.txtCostCentre.Text = "GEN"
+        f.txtAccCode.Text = "4000"
+        Return f
+    End Function
+
+    ' New/Amend PO's saves the keyed order with the supplier's reference, wanted on the day given;
+    ' gives its number.
+    Private Function SavedPurchaseOrder(ByVal f As frmPONew, ByVal suppRef As String, ByVal wanted As Date) As String
+        f.txtSuppRef.Text = suppRef
+        f.chkReqDelDate.Checked = True
+        f.dtpReqDelDate.Value = wanted
+        Dim said = s.Saying(Sub() f.btnSavePO.PerformClick())
+        Dim no = s.Scalar("SELECT ISNULL(MAX(pPONO), 0) FROM s3POMAIN WHERE pSUPPREF = ?", suppRef)
+        Assert.Equal({"Save this New Purchase Order?", "P.O. No " & no & " Saved and waiting for Authorisation."}, said)
+        Return no
+    End Function
+
+    ' New/Amend PO's: a line for a customer's job (I/E double-clicked to E, then the customer's name,
+    ' reference and job number; no employee, whose list is on the internal panel) is added, and the
+    ' order saved with it.
+    <Fact>
+    Public Sub NewAmendPOsSavesAnExternalLineWithNoEmployee()
+        StockItemWithARange(85, "SHELF5", "Shelf")
+        Supplier("SHF", "Shelf Supplies")
+        StockSupplier("SHELF5", "Shelf", "Shelf Supplies", "SH-5", "Shelf 5", "1", "1")
+        Dim f = KeyedPurchaseOrderLine("Shelf Supplies", "SHELF5", 2)
+        s.Boxes.Run(Sub() Session.Invoke(f.txtIntorExt, "OnDoubleClick", EventArgs.Empty))
+        f.txtCustName.Text = "Ann Smith" : f.txtCustRef.Text = "AS-1" : f.txtJobNo.Text = "41"
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        Dim no = SavedPurchaseOrder(f, "SHF-2", Today.AddDays(1))
+        Dim rs = s.Sql("SELECT pINTOREXT, pECUSTNAME, pEJOBNO FROM s3POLINE WHERE pPONO = ?", no)
+        Assert.Equal({"E", "Ann Smith", "41"}, Enumerable.Range(0, 3).Select(Function(i) CStr(rs.Fields(i).Value)))
+    End Sub
+
+    ' New/Amend PO's takes today as the day an order is wanted: the order is saved, then amended
+    ' (confirmed) and copied (confirmed) to a new order wanted today too.
+    <Fact>
+    Public Sub NewAmendPOsSavesAndCopiesAnOrderWantedToday()
+        StockItemWithARange(86, "RAIL6", "Rail")
+        Supplier("RLS", "Rail Supplies")
+        StockSupplier("RAIL6", "Rail", "Rail Supplies", "RL-6", "Rail 6", "1", "1")
+        Dim f = KeyedPurchaseOrderLine("Rail Supplies", "RAIL6", 2)
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        Dim no = SavedPurchaseOrder(f, "RLS-2", Today)
+        f.txtAmendPO.Text = no
+        Assert.Equal({"All current P.O. information will be cleared. Continue?"}, s.Saying(Sub() f.btnAmend.PerformClick()))
+        Dim said = s.Saying(Sub() f.btnCopyPO.PerformClick())
+        Dim copy = s.Scalar("SELECT MAX(pPONO) FROM s3POMAIN WHERE pSUPPREF = ?", "RLS-2")
+        Assert.Equal({"Copy this Purchase Order to a New UnAuthorised Purchase Order?", "Purchase Order was Copied to New No " & copy & " and is waiting for Authorisation."}, said)
+        Assert.Equal(Today, CDate(s.Sql("SELECT pREQDELDATE FROM s3POMAIN WHERE pPONO = ?", copy).Fields(0).Value))
+    End Sub
+
+    ' New/Amend PO's: Amend of an earlier order, answered No, leaves the order being keyed a new one,
+    ' which is then saved.
+    <Fact>
+    Public Sub NewAmendPOsStillSavesANewOrderWhenAmendIsAnsweredNo()
+        StockItemWithARange(87, "KNOB7", "Knob")
+        Supplier("KNS", "Knob Stores")
+        StockSupplier("KNOB7", "Knob", "Knob Stores", "KN-7", "Knob 7", "1", "1")
+        Dim f = KeyedPurchaseOrderLine("Knob Stores", "KNOB7", 1)
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        Dim earlier = SavedPurchaseOrder(f, "KNB-1", Today.AddDays(1))
+        f = KeyedPurchaseOrderLine("Knob Stores", "KNOB7", 2)
+        f.txtAmendPO.Text = earlier
+        Dim no As New MessageBoxes(2)
+        no.Run(Sub() f.btnAmend.PerformClick())
+        Assert.Equal({"All current P.O. information will be cleared. Continue?"}, no.Said)
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        SavedPurchaseOrder(f, "KNB-2", Today.AddDays(1))
     End Sub
 
     ' Route Maintenance adds a route type to the default machine group and lists it; a route type
