@@ -145,6 +145,112 @@ Public Class HelpdeskJobs
         Assert.Contains("Report Saved Successfully", SaveAs(f, "Closed jobs"))
     End Sub
 
+    ' Report Creation Tool: the formula of a new running total's evaluation (Running Totals, New,
+    ' Evaluate by Formula), its condition keyed on the calculator (cell, keys, Save, Save); gives
+    ' what the evaluation's box then shows, and what the boxes said.
+    Private Function EvaluationFormula(ByVal ParamArray keys() As String) As Tuple(Of String, List(Of String))
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.Boxes.Run(Sub() Session.Reveal(f.bttnNewTotal))
+        s.Clicking(f.bttnNewTotal)
+        f.comboTotEvalType.SelectedItem = "Formula"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim n = s.Boxes.Said.Count
+        s.WithDialog(Of frmReportFormula)(Sub() press.Invoke(f.bttnEditEval, {f.bttnEditEval.Properties.Buttons(0)}),
+            Sub(d)
+                Session.Invoke(Session.Find(Of DataGridView)(d.gridFormulaDetail), "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Dim calc = Session.All(Of DevExpress.XtraEditors.SimpleButton)(d.PopupContainerControl1)
+                For Each k In keys
+                    calc.Single(Function(b) b.Text = k).PerformClick()
+                Next
+                d.bttnPopupSave.PerformClick()
+                d.bttnSaveFormula.PerformClick()
+            End Sub)
+        Return Tuple.Create(f.bttnEditEval.Text, s.Boxes.Said.Skip(n).Where(Function(x) x <> "There was an error refreshing the field list.").ToList())
+    End Function
+
+    ' The Report Creation Tool's formula keeps a decimal as keyed, zeros after the point and all.
+    <Fact>
+    Public Sub ReportCreationToolKeepsTheZerosOfADecimal()
+        Dim r = EvaluationFormula("1", ".", "0", "0", "5")
+        Assert.Empty(r.Item2)
+        Assert.Equal("1.005", r.Item1)
+    End Sub
+
+    ' The Report Creation Tool's formula dialog refuses a formula it cannot solve (a stray ")"), and
+    ' the running total does not take it.
+    <Fact>
+    Public Sub ReportCreationToolRefusesAFormulaItCannotSolve()
+        Dim r = EvaluationFormula("1", ")")
+        Assert.Equal({"The formula is not valid."}, r.Item2)
+        Assert.Equal("", r.Item1)
+    End Sub
+
+    ' The Report Creation Tool's Relationships tab, with the rows its tests add to the report tables
+    ' taken out again afterwards.
+    Private Sub WithRelations(ByVal work As Action(Of frmReportRelations))
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageRelationships)
+        Try
+            work(Session.Find(Of frmReportRelations)(f.tabpageRelationships))
+        Finally
+            For Each t In {"agREPORTFIELDSPARAM", "agREPORTFIELDSDET", "agREPORTLINKS"}
+                s.Sql("DELETE FROM " & t)
+            Next
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE sFRFIELD = ?", "Staff Name")
+        End Try
+    End Sub
+
+    ' A report field on a table (Relationships, Report Fields: name, table, field, Add), focused.
+    Private Sub AddStaffNameField(ByVal r As frmReportRelations)
+        r.comboFieldTable.SelectedItem = "s3STAFF"
+        r.comboFieldField.SelectedItem = "FORENAME"
+        r.txtFrName.EditValue = "Staff Name"
+        s.Clicking(r.bttnAddField)
+        r.gridviewFields.FocusedRowHandle = RowOf(r.gridviewFields, "sFRFIELD", "Staff Name")
+    End Sub
+
+    ' Relationships: removing a link (Links, Remove, Yes) that a report field uses takes the link
+    ' and the field's use of it away.
+    <Fact>
+    Public Sub ReportRelationsRemovesALinkAndTheFieldsUseOfIt()
+        WithRelations(Sub(r)
+                          s.Clicking(r.bttnAddLink)
+                          r.comboTable1.SelectedItem = "agHELPDESKJOBS" : r.comboField1.SelectedItem = "iASSIGNEDTO"
+                          r.comboTable2.SelectedItem = "s3STAFF" : r.comboField2.SelectedItem = "SYSID"
+                          Assert.Empty(s.Clicking(r.bttnSaveLink))
+                          AddStaffNameField(r)
+                          r.gridviewAddLink.FocusedRowHandle = RowOf(r.gridviewAddLink, "Table 2", "agHELPDESKJOBS")
+                          Assert.Empty(s.Clicking(r.bttnAddFieldLink))
+                          Assert.Equal(1, r.gridviewFieldLinks.RowCount)
+                          r.gridviewLinks.FocusedRowHandle = 0
+                          Assert.Equal({"Remove the selected link?"}, s.Clicking(r.bttnRemoveLink))
+                          Assert.Equal(0, r.gridviewLinks.RowCount)
+                          Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agREPORTLINKS"))
+                          Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agREPORTFIELDSDET"))
+                      End Sub)
+    End Sub
+
+    ' Relationships: a report field's parameter entered a second time, the same in every part, is
+    ' refused.
+    <Fact>
+    Public Sub ReportRelationsRefusesTheSameParameterTwice()
+        WithRelations(Sub(r)
+                          AddStaffNameField(r)
+                          Session.Reveal(r.bttnAddParameter)
+                          r.comboTableParam.SelectedItem = "s3STAFF"
+                          r.comboFieldParam.SelectedItem = "FORENAME"
+                          r.comboOperationParam.SelectedItem = "Equal To"
+                          r.txtValParam.EditValue = "Ann"
+                          Assert.Empty(s.Clicking(r.bttnAddParameter))
+                          r.comboTableParam.SelectedItem = "s3STAFF"
+                          r.comboFieldParam.SelectedItem = "FORENAME"
+                          r.txtValParam.EditValue = "Ann"
+                          Assert.Equal({"Parameter already exists."}, s.Clicking(r.bttnAddParameter))
+                          Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agREPORTFIELDSPARAM"))
+                      End Sub)
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
