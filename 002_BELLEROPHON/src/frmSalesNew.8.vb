@@ -314,6 +314,9 @@ Partial Public Class frmSalesNew
                                 If s3GBCode.FixNull(rs.Fields("sSOLDBY").Value) = "L" Then
                                     lblWtopLen.Visible = True
                                     txtWtopLen.Visible = True
+                                    lblWtopDepth.Visible = False
+                                    txtWtopDepth.Visible = False
+                                    txtWtopDepth.Text = "0"
                                     txtWtopLen.Focus()
                                 End If
                                 If s3GBCode.FixNull(rs.Fields("sSOLDBY").Value) = "A" Then
