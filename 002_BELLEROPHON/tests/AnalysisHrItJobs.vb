@@ -505,6 +505,31 @@ Public Class AnalysisHrItJobs
         Assert.All(rows, Sub(r) Assert.Equal(Today.Year.ToString(), CStr(r("pYEAR"))))
     End Sub
 
+    ' Sales Analysis of the units alone names them on the chart's value axis.
+    <Fact>
+    Public Sub SalesAnalysisTitlesAChartOfUnitsAlone()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmSalesAnalysis)(s.OpenBehindGate("Analysis", "Sales Analysis"))
+        f.cbOrders.Checked = False
+        f.cbValue.Checked = False
+        f.cbUnits.Checked = True
+        f.cbYear.Text = Today.Year.ToString()
+        Assert.Empty(s.Saying(Sub() f.btRefresh.PerformClick()))
+        Assert.Equal("Number of Units", f.Chart1.ChartAreas(0).AxisY.Title)
+    End Sub
+
+    ' Sales Analysis's Copy, with no figure selected under the chart, copies nothing and says nothing.
+    <Fact>
+    Public Sub SalesAnalysisCopiesNothingWithNoFigureSelected()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmSalesAnalysis)(s.OpenBehindGate("Analysis", "Sales Analysis"))
+        f.cbData.Checked = True
+        f.cbYear.Text = Today.Year.ToString()
+        Assert.Empty(s.Saying(Sub() f.btRefresh.PerformClick()))
+        f.dgvData.ClearSelection()
+        Assert.Empty(s.Saying(Sub() f.CopyToClip.PerformClick()))
+    End Sub
+
     ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
     <Fact>
     Public Sub AnalysisRelationshipsListsTheDivisions()

@@ -976,6 +976,29 @@ Public Class FinanceJobs
         Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
     End Sub
 
+    ' Sales Orders > New Order: a worktop sold by length, keyed after one sold by area was looked up
+    ' (each a worktop of the range and colour, as Stock Records saves it), is added with its length
+    ' alone, its depth 0.
+    <Fact>
+    Public Sub SalesOrdersAddsAWorktopByLengthAfterOneByArea()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939010, "14", "WORKTOPS")
+        For Each w In {({"939011", "WTAREA", "A"}), ({"939012", "WTLEN", "L"})}
+            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, ?)", CInt(w(0)), CInt(w(0)), w(1), "Worktop", "Worktop", 939010, w(2))
+            Sellable(CInt(w(0)), 50)
+        Next
+        NewCustomer("Oak Homes")
+        Dim f = KeyOrder("Oak Homes", "Kitchen 6")
+        f.txtItem.Text = "WTAREA"
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+        f.txtWtopLen.Text = "2"
+        Dim n = s.Boxes.Said.Count
+        s.KeyLine(f, "WTLEN", "1")
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim rs = s.Sql("SELECT sLENGTH, sWIDTH FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", CInt(f.lblORDERNO.Text.Substring(2)), 939012)
+        Assert.Equal({2.0, 0.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
+    End Sub
+
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
     ' assigned to the buyer picked in the staff list.
     <Fact>
