@@ -999,6 +999,33 @@ Public Class FinanceJobs
         Assert.Equal({2.0, 0.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
     End Sub
 
+    ' Sales Orders > New Order: an assembly line amended to a cabinet (double-clicked in the list, its
+    ' code typed over and the box left, Update Item) moves its price from the order's assembly total to its
+    ' furniture total.
+    <Fact>
+    Public Sub SalesOrdersAmendsAnAssemblyLineToACabinet()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939020, "18", "ASSEMBLY")
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939021, 939021, "ASM1", "Assembly", "Assembly", 939020)
+        Sellable(939021, 30)
+        NewCustomer("Ash Homes")
+        Dim f = KeyOrder("Ash Homes", "Kitchen 7", more:={"ASM1", "1"})
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        Dim totals = Function()
+                         Dim rs = s.Sql("SELECT sFURN, sCARR FROM s3ORDERPRICE WHERE sORDERNO = ?", ord)
+                         Return {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)}
+                     End Function
+        Assert.Equal({300.0, 30.0}, totals())
+        Dim n = s.Boxes.Said.Count
+        f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(2).Text = "ASM1").Selected = True
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewItems, {EventArgs.Empty}))
+        f.txtItem.Text = "WALL500"
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+        s.Boxes.Run(Sub() f.btnUpdateItem.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({400.0, 0.0}, totals())
+    End Sub
+
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
     ' assigned to the buyer picked in the staff list.
     <Fact>
