@@ -1026,6 +1026,30 @@ Public Class FinanceJobs
         Assert.Equal({400.0, 0.0}, totals())
     End Sub
 
+    ' Sales Orders > New Order under a regional setting that writes a decimal comma (French): a line
+    ' priced 99.50 is saved at that price, and the order's furniture total with it.
+    <Fact>
+    Public Sub SalesOrdersSavesALineUnderADecimalCommaSetting()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939031, 939031, "TALL600", "Tall unit 600", "Tall 600", 930001)
+        Sellable(939031)
+        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939331, 939031, 930004, 99.5, 50)
+        NewCustomer("Elm Homes")
+        Dim f = KeyOrder("Elm Homes", "Kitchen 8")
+        Dim n = s.Boxes.Said.Count
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            s.KeyLine(f, "TALL600", "1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        Assert.Equal(99.5, CDbl(s.Sql("SELECT sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 939031).Fields(0).Value))
+        Assert.Equal(399.5, CDbl(s.Sql("SELECT sFURN FROM s3ORDERPRICE WHERE sORDERNO = ?", ord).Fields(0).Value))
+    End Sub
+
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
     ' assigned to the buyer picked in the staff list.
     <Fact>
