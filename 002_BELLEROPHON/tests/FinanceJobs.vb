@@ -1008,8 +1008,8 @@ Public Class FinanceJobs
         s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939020, "18", "ASSEMBLY")
         s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939021, 939021, "ASM1", "Assembly", "Assembly", 939020)
         Sellable(939021, 30)
-        NewCustomer("Ash Homes")
-        Dim f = KeyOrder("Ash Homes", "Kitchen 7", more:={"ASM1", "1"})
+        NewCustomer("Rowan Homes")
+        Dim f = KeyOrder("Rowan Homes", "Kitchen 7", more:={"ASM1", "1"})
         Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
         Dim totals = Function()
                          Dim rs = s.Sql("SELECT sFURN, sCARR FROM s3ORDERPRICE WHERE sORDERNO = ?", ord)
@@ -1034,8 +1034,8 @@ Public Class FinanceJobs
         s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939031, 939031, "TALL600", "Tall unit 600", "Tall 600", 930001)
         Sellable(939031)
         s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939331, 939031, 930004, 99.5, 50)
-        NewCustomer("Elm Homes")
-        Dim f = KeyOrder("Elm Homes", "Kitchen 8")
+        NewCustomer("Tarn Homes")
+        Dim f = KeyOrder("Tarn Homes", "Kitchen 8")
         Dim n = s.Boxes.Said.Count
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
