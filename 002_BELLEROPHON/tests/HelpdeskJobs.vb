@@ -251,6 +251,77 @@ Public Class HelpdeskJobs
                       End Sub)
     End Sub
 
+    ' The names of the reports kept in agREPORTS.
+    Private Function ReportNames() As List(Of String)
+        Dim names As New List(Of String)
+        Dim rs = s.Sql("SELECT sFILENAME FROM agREPORTS")
+        Do Until rs.EOF
+            names.Add(CStr(rs.Fields("sFILENAME").Value))
+            rs.MoveNext()
+        Loop
+        Return names
+    End Function
+
+    ' Report Creation Tool: new reports saved under these names (the last one stays open), then
+    ' the Report Maintenance tab with its grid sorted by report name.
+    Private Function MaintenanceSortedBy(ByVal order As DevExpress.Data.ColumnSortOrder, ByVal ParamArray names() As String) As frmReports2
+        Dim f As frmReports2 = Nothing
+        For Each name In names
+            f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+            Assert.Contains("Report Saved Successfully", SaveAs(f, name))
+        Next
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportMaintenance)
+        f.gridviewReportsMaint.Columns("sFILENAME").SortOrder = order
+        Return f
+    End Function
+
+    ' Report Maintenance, its grid sorted Z to A: Remove (Yes) takes away the focused report only.
+    <Fact>
+    Public Sub ReportMaintenanceRemovesTheFocusedReportOfASortedGrid()
+        Dim f = MaintenanceSortedBy(DevExpress.Data.ColumnSortOrder.Descending, "Xray jobs", "Zulu jobs", "Yankee jobs")
+        f.gridviewReportsMaint.FocusedRowHandle = RowOf(f.gridviewReportsMaint, "sFILENAME", "Zulu jobs")
+        Assert.Equal({"Permamently remove the selected report?"}, s.Saying(Sub() f.bttnRemoveReport.PerformClick()))
+        Dim names = ReportNames()
+        Assert.DoesNotContain("Zulu jobs", names)
+        Assert.Contains("Xray jobs", names)
+        Assert.Contains("Yankee jobs", names)
+    End Sub
+
+    ' Report Maintenance, its grid sorted A to Z: a name typed in Rename goes to the focused report.
+    <Fact>
+    Public Sub ReportMaintenanceRenamesTheFocusedReportOfASortedGrid()
+        Dim f = MaintenanceSortedBy(DevExpress.Data.ColumnSortOrder.Ascending, "Bravo jobs", "Alpha jobs", "Charlie jobs")
+        f.gridviewReportsMaint.FocusedRowHandle = RowOf(f.gridviewReportsMaint, "sFILENAME", "Alpha jobs")
+        f.bttnEditRenameReport.Text = "Delta jobs"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Empty(s.Saying(Sub() press.Invoke(f.bttnEditRenameReport, {f.bttnEditRenameReport.Properties.Buttons(0)})))
+        Dim names = ReportNames()
+        Assert.DoesNotContain("Alpha jobs", names)
+        Assert.Contains("Delta jobs", names)
+        Assert.Contains("Bravo jobs", names)
+    End Sub
+
+    ' Report Creation Tool: a new calculated formula typed as "(12" with the point key pressed by
+    ' mistake, then ")", reads "(12)".
+    <Fact>
+    Public Sub ReportCreationToolDropsAPendingPointBeforeABracket()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit)
+        s.Boxes.Run(Sub() f.tabControlEdit.SelectedTabPage = f.tabPageFormulae)
+        f.txtNewFormula.Text = "Margin"
+        s.Boxes.Run(Sub() f.bttnNewFormula.PerformClick())
+        ' (a double click on the formula's detail row opens its calculator)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Invoke(f.gridviewFormulaDetail, "CellDoubleClicked", New DataGridViewCellEventArgs(0, 0)))
+        For Each key In {f.bttnCalcLBracket, f.bttnCalc1, f.bttnCalc2, f.bttnCalcPoint, f.bttnCalcRBracket}
+            s.Boxes.Run(Sub() key.PerformClick())
+        Next
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("(12)", f.txtCalc.Text)
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
