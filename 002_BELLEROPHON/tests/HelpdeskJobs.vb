@@ -327,22 +327,27 @@ Public Class HelpdeskJobs
     <Fact>
     Public Sub ReportCreationToolSavesTheEvaluationFieldOfARunningTotal()
         s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900005, "iASSIGNEDTO", "Assigned To", "agHELPDESKJOBS")
-        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
-        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
-        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit)
-        s.Boxes.Run(Sub() f.tabControlEdit.SelectedTabPage = f.XtraTabPage2)
-        s.Boxes.Run(Sub() f.bttnNewTotal.PerformClick())
-        f.comboboxTotalType.SelectedItem = "Count"
-        f.radiogroupTotal.SelectedIndex = 0
-        Dim fields = DirectCast(f.lookupTotal.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
-        f.lookupTotal.ItemIndex = fields.FindIndex(Function(r) CStr(r("sFRFIELD")) = "Assigned To")
-        f.comboTotEvalType.SelectedItem = "Change Of Field"
-        f.lookupFieldTotEval.ItemIndex = f.lookupTotal.ItemIndex
-        s.Boxes.Run(Sub() f.bttnAddTotal.PerformClick())
-        Assert.Contains("Report Saved Successfully", SaveAs(f, "Jobs per engineer"))
-        Dim rs = s.Sql("SELECT t.sEVALTYPE, t.sEVALFIELDNAME FROM agREPORTTOTALS t JOIN agREPORTS r ON t.iREPORTID = r.SYSREPORTS WHERE r.sFILENAME = ?", "Jobs per engineer")
-        Assert.Equal("Change Of Field", CStr(rs.Fields("sEVALTYPE").Value))
-        Assert.Equal("iASSIGNEDTO", Convert.ToString(rs.Fields("sEVALFIELDNAME").Value))
+        ' (the field is taken out again at the end: ReportCreationToolOffersTheReportFields expects its own field alone)
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+            s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit)
+            s.Boxes.Run(Sub() f.tabControlEdit.SelectedTabPage = f.XtraTabPage2)
+            s.Boxes.Run(Sub() f.bttnNewTotal.PerformClick())
+            f.comboboxTotalType.SelectedItem = "Count"
+            f.radiogroupTotal.SelectedIndex = 0
+            Dim fields = DirectCast(f.lookupTotal.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
+            f.lookupTotal.ItemIndex = fields.FindIndex(Function(r) CStr(r("sFRFIELD")) = "Assigned To")
+            f.comboTotEvalType.SelectedItem = "Change Of Field"
+            f.lookupFieldTotEval.ItemIndex = f.lookupTotal.ItemIndex
+            s.Boxes.Run(Sub() f.bttnAddTotal.PerformClick())
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Jobs per engineer"))
+            Dim rs = s.Sql("SELECT t.sEVALTYPE, t.sEVALFIELDNAME FROM agREPORTTOTALS t JOIN agREPORTS r ON t.iREPORTID = r.SYSREPORTS WHERE r.sFILENAME = ?", "Jobs per engineer")
+            Assert.Equal("Change Of Field", CStr(rs.Fields("sEVALTYPE").Value))
+            Assert.Equal("iASSIGNEDTO", Convert.ToString(rs.Fields("sEVALFIELDNAME").Value))
+        Finally
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900005)
+        End Try
     End Sub
 
     ' The row of a grid whose column holds text.
