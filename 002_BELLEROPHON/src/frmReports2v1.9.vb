@@ -177,7 +177,7 @@ Partial Public Class frmReports2
                         myMum.SaveParameters()
                         myMum.SaveReportStatic()
                         myMum.SaveSubReports()
-                        cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved")
+                        If Not myMum.blnSelectionSaveFailed Then cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved")
                         myMum.blnSaving = False
 
                     Case ReportCommand.SaveFileAs
@@ -212,9 +212,9 @@ Partial Public Class frmReports2
                                 myMum.SaveParameters()
                                 myMum.SaveReportStatic()
                                 myMum.SaveSubReports()
-                                panel.ReportState = DevExpress.XtraReports.UserDesigner.ReportState.Saved
+                                If Not myMum.blnSelectionSaveFailed Then panel.ReportState = DevExpress.XtraReports.UserDesigner.ReportState.Saved
                                 myMum.blnSaving = False
-                                cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved")
+                                If Not myMum.blnSelectionSaveFailed Then cMsgBoxOK("OK", "Report Saved Successfully", "Report Saved")
                             End If
                         Else
                             ' This flag carries a cancelled Save As back to the New or Open call
