@@ -350,6 +350,76 @@ Public Class HelpdeskJobs
         End Try
     End Sub
 
+    ' Report Creation Tool: a selection condition edited (a second value added) and saved stays one
+    ' condition in the list.
+    <Fact>
+    Public Sub ReportCreationToolEditsASelectionInPlace()
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900011, "iTYPE", "Job Type", "agHELPDESKJOBS")
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            Dim view = DirectCast(f.gridSelection.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim addValue = Sub(v As String)
+                               f.bttnAddOp.Text = v
+                               press.Invoke(f.bttnAddOp, {f.bttnAddOp.Properties.Buttons(0)})
+                           End Sub
+            s.Boxes.Run(Sub()
+                            ToolButton(f, "New").PerformClick()
+                            f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                            f.tabControlEdit.SelectedTabPage = f.XtraTabPage1
+                        End Sub)
+            Dim said = s.Saying(Sub()
+                                    f.bttnAddSelection.PerformClick()
+                                    f.lookupFieldSubject.Text = "Job Type"
+                                    f.comboOperation.Text = "Equal To"
+                                    addValue("5")
+                                    f.bttnSaveSelection.PerformClick()
+                                    view.FocusedRowHandle = 0
+                                    f.bttnEditSelection.PerformClick()
+                                    addValue("7")
+                                    f.bttnSaveSelection.PerformClick()
+                                End Sub)
+            ' (the designer stand-in has no designer host, so the field list cannot be refreshed)
+            Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+            Assert.Equal(1, view.RowCount)
+            Assert.Equal("Job Type", CStr(view.GetRowCellValue(0, "Field")))
+        Finally
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900011)
+        End Try
+    End Sub
+
+    ' Report Creation Tool: a number typed on the formula calculator as 1 . 0 5 is kept as 1.05, as
+    ' the formula shows when opened again.
+    <Fact>
+    Public Sub ReportCreationToolKeepsADecimalTypedInAFormula()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim typed As String = Nothing
+        s.Boxes.Run(Sub()
+                        ToolButton(f, "New").PerformClick()
+                        f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                        f.tabControlEdit.SelectedTabPage = f.tabPageFormulae
+                    End Sub)
+        Dim said = s.Saying(Sub()
+                                f.txtNewFormula.Text = "Rate"
+                                f.radiogroupFormula.SelectedIndex = 0
+                                f.bttnNewFormula.PerformClick()
+                                ' (a double click on the formula's row opens the calculator)
+                                Dim rows = Session.Find(Of DataGridView)(f.gridFormulaDetail)
+                                Dim detail = rows.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.Tag Is f.gridviewFormulaDetail.Columns("Detail")).Index
+                                Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                For Each b In {f.bttnCalc1, f.bttnCalcPoint, f.bttnCalc0, f.bttnCalc5}
+                                    b.PerformClick()
+                                Next
+                                typed = f.txtCalc.Text
+                                f.bttnSaveFormula.PerformClick()
+                                f.gridviewFormulae.FocusedRowHandle = 0
+                                f.bttnFormulaEdit.PerformClick()
+                            End Sub)
+        Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+        Assert.Equal("1.05", typed)
+        Assert.Equal("1.05", f.txtCalc.Text)
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
