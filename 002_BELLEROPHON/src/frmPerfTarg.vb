@@ -76,10 +76,10 @@ Public Class frmPerfTarg
                 chProductTypes.Items.Add(myNewRecordset.Fields("sTypeDesc").Value, CheckState.Unchecked)
                 myNewRecordset.MoveNext()
             End While
-            myNewRecordset.Close()
         Catch ex As Exception
 
         End Try
+        If myNewRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myNewRecordset.Close()
         iBoxId = 1
         Dim oBox = New DevExpress.XtraEditors.CheckedListBoxControl
         For iBoxId = 1 To 7
@@ -90,7 +90,7 @@ Public Class frmPerfTarg
             oBox.Items.Clear()
             SQLString = "Select * from s3ORDERTYPELEVEL" & iBoxId & " order by lDesc"
             myNewRecordset.Open(SQLString)
-            myNewRecordset.MoveFirst()
+            If Not myNewRecordset.EOF Then myNewRecordset.MoveFirst()
             While Not myNewRecordset.EOF
                 sName = myNewRecordset.Fields("lDesc").Value
                 ' The level boxes start fully checked, unlike the other lists, which start
@@ -152,6 +152,8 @@ Public Class frmPerfTarg
             ' list stays empty and no year is selected.
             cbFinYear.Text = CalcYear()
         Catch ex As Exception
+        Finally
+            If myNewRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myNewRecordset.Close()
         End Try
     End Sub
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
@@ -222,10 +224,11 @@ Public Class frmPerfTarg
         calcTotal()
         Dim i As Integer = 0
         Dim iCurrTotal As Integer = 0
+        Dim dTarget As Double = 0 : Double.TryParse(TextEdit1.Text, dTarget)
         For i = 1 To retval
             ' Each period's amount is the target times its percentage. For example, 50000 with 20
             ' in a period gives 50000 * 20 / 100 = 10000, stored in an Int64 column.
-            myTotals.Item(i) = s3GBCode.FixNullInt(CInt(TextEdit1.Text)) * (s3GBCode.FixNullInt(myRow.Item(i)) / 100)
+            myTotals.Item(i) = s3GBCode.FixNullInt(CInt(dTarget)) * (s3GBCode.FixNullInt(myRow.Item(i)) / 100)
             iCurrTotal += myTotals.Item(i)
         Next
         ' myColumn still refers to the Total column, the last one added when the grid was built.
@@ -250,6 +253,8 @@ Public Class frmPerfTarg
                 ' leaves the list empty.
                 cbSub.Text = cbSub.Properties.Items(0).ToString
             Catch ex As Exception
+            Finally
+                If myNewRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myNewRecordset.Close()
             End Try
         ElseIf sItemType = "Individual" Then
             ' Only enabled users with a linked staff row are listed. Names are joined as "FORENAME
@@ -267,6 +272,8 @@ Public Class frmPerfTarg
                 End While
                 cbSub.Text = cbSub.Properties.Items(0).ToString
             Catch ex As Exception
+            Finally
+                If myNewRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then myNewRecordset.Close()
             End Try
         End If
     End Sub
@@ -274,7 +281,7 @@ Public Class frmPerfTarg
         myColumn.ReadOnly = False
         myRow.Item("Total") = 0
         For i = 1 To retval
-            myRow.Item("Total") = s3GBCode.FixNullInt(myRow.Item("Total")) + myRow.Item(i)
+            myRow.Item("Total") = s3GBCode.FixNullInt(myRow.Item("Total")) + s3GBCode.FixNullInt(myRow.Item(i))
         Next
         ' This only warns. Totals over 100 are still kept and used.
         If s3GBCode.FixNullInt(myRow("Total")) > 100 Then
