@@ -593,6 +593,20 @@ Public Class AnalysisHrItJobs
                      Rows("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push"))
     End Sub
 
+    ' Performance Targets takes a period's percentage cleared in the grid as none: the totals follow.
+    <Fact>
+    Public Sub PerformanceTargetsTakesAClearedPercentageAsNone()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        f.txtTarName.Text = "Summer push"
+        f.TextEdit1.Text = "1000"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", DBNull.Value))
+        Assert.Equal({"60", "600"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
+    End Sub
+
     ' Performance Targets saves an individual's target for a member HR > Staff > New made (who has no
     ' division) and Staff/Users made a user: the rows carry an empty division.
     <Fact>

@@ -252,6 +252,23 @@ Public Class BetaJobs
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agPROMOCODES"))
     End Sub
 
+    ' Promo Codes: Update with the details cleared (no code picked) updates nothing, says so, and
+    ' writes no products for a code that is not there.
+    <Fact>
+    Public Sub PromoCodesUpdateWithNoCodePickedWritesNoProducts()
+        StockItem("CATCH", "Fittings")
+        Dim m = SalesOrders()
+        Dim f = Place(New frmPromoCodes With {.myDad = s.Main, .myMum = m}, m.xtcSalesOrders, "Promotional Codes", Sub(x) x.FormStart())
+        m.bPromoCodes = True
+        s.Boxes.Run(Sub() f.btnClearDetails.PerformClick())
+        f.txtCode.Text = "AUTUMN" : f.txtDesc.Text = "Autumn sale" : f.rgValueType.SelectedIndex = 0 : f.txtValue.Value = 5
+        f.rgPromoType.SelectedIndex = 1
+        f.txtProdCode.Text = "CATCH"
+        Assert.Empty(Key(f.txtProdCode, Keys.Enter))
+        Assert.Equal({"There was an Error Updating the Promotional Code."}, s.Clicking(f.btnUpdate))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agPROMOPRODS WHERE SYSPROMOCODES = 0"))
+    End Sub
+
     ' Sales Order Maint. (System Options): an order type of the Type level and one of the Cross Charge
     ' level added; a Type already there is refused.
     <Fact>

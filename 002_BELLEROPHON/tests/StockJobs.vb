@@ -898,6 +898,34 @@ Public Class StockJobs
         Assert.Equal(s.Scalar("SELECT sGROUPNAME FROM agMACHINEGROUPS WHERE sSYSMACHINEGROUPS = ?", DefaultGroupId()), CStr(v.GetRowCellValue(row, "Group")))
     End Sub
 
+    ' Routes New removes a route stage that has a work type (added in Route Maintenance) attached,
+    ' and lists it no more.
+    <Fact>
+    Public Sub RoutesNewRemovesARouteStageWithAWorkType()
+        DefaultMachineGroup(7992001, "Drilling")
+        Dim rm = Session.Find(Of frmRouteMaintenance)(s.OpenFresh(Stock, "Route Maintenance"))
+        rm.txtroutename.Text = "Bore"
+        Assert.Empty(s.Saying(Sub() rm.BtnAdd.PerformClick()))
+        Dim f = Session.Find(Of frmRoutes)(s.OpenFresh(Stock, "Routes New"))
+        f.TxtRouteName.Text = "Dowel bore" : f.TxtCode.Text = "DB1" : f.TxtCost.Text = "2"
+        Assert.Empty(s.Saying(Sub() f.BtnAdd.PerformClick()))
+        Dim v = f.GvRoutes
+        Dim focus = Sub() s.Boxes.Run(Sub() v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Description")) = "Dowel bore"))
+        focus()
+        s.Boxes.Run(Sub() f.ComType.SelectedItem = "Bore")
+        Assert.Empty(s.Saying(Sub() f.BtnAddType.PerformClick()))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agROUTETYPES t JOIN s3ROUTESTAGES r ON r.SYSID = t.RouteSys WHERE r.rROUTEDESCRIPTION = ?", "Dowel bore"))
+        focus()
+        Assert.Equal({"Delete route: Dowel bore"}, s.Saying(Sub() f.BtnRemove.PerformClick()))
+        Assert.DoesNotContain("Dowel bore", Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Description"))))
+        ' (the work type removed again in Route Maintenance, and that screen closed: it fills its name
+        ' box from the first type it lists)
+        rm = Session.Find(Of frmRouteMaintenance)(s.OpenFresh(Stock, "Route Maintenance"))
+        s.Boxes.Run(Sub() rm.GvRouteTypes.FocusedRowHandle = Enumerable.Range(0, rm.GvRouteTypes.RowCount).Single(Function(i) CStr(rm.GvRouteTypes.GetRowCellValue(i, "Name")) = "Bore"))
+        Assert.Equal({"Delete type: Bore"}, s.Saying(Sub() rm.BtnRemove.PerformClick()))
+        s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Single(Function(p) p.Controls.Contains(rm)).Dispose()
+    End Sub
+
     ' Update Products reads a supplier's price file (the supplier's id on each line) and updates the
     ' ticked details of the supplier's code: its description, retail and commercial costs and the
     ' range's list price.

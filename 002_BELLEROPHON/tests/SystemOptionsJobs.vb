@@ -459,6 +459,18 @@ Public Class SystemOptionsJobs
         Assert.Equal("1 records.", f.lblRowCount.Text)
     End Sub
 
+    ' SQL Script Tool runs a table's creation once: it says the command ran, and the table is there.
+    <Fact>
+    Public Sub SqlScriptToolCreatesATableOnce()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmSQLTool)(m, m.bbiSQLTool)
+        Dim n = s.Boxes.Said.Count
+        f.meSQL.Text = "CREATE TABLE agSCRIPTNOTES (sNOTE nvarchar(50))"
+        s.Boxes.Run(Sub() f.bbiRunSQL.PerformClick())
+        Assert.Equal({"Are you sure you want to run the SQL command?", "The SQL command ran successfully. 0 rows were affected."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM agSCRIPTNOTES"))
+    End Sub
+
     ' System Keys: activating sends the keys to the activation service, whose stand-in refuses
     ' them; the trial stays as it was.
     <Fact>
