@@ -132,6 +132,8 @@ Partial Public Class frmPONew
             myUserRST.Close()
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Supplier Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub PopCustName(ByVal myCboxName As ComboBox)
@@ -180,7 +182,7 @@ Partial Public Class frmPONew
                     ' none matches, row 0 is used.
                     If myUserRST.Fields("CUSTNO").Value = myDortatro Then
                         myHQSEEKER = i
-                        lblDELADDID.Text = arrCUSTNAME(i).DELADDID.ToString
+                        lblDELADDID.Text = myUserRST.Fields("DELADDID").Value.ToString
 
                     End If
                     arrCUSTNAME(i).ADDRESS1 = myUserRST.Fields("ADD1").Value
@@ -208,6 +210,8 @@ Partial Public Class frmPONew
 
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Customer Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub PopEmpName(ByVal myCboxName As ComboBox)
@@ -247,6 +251,8 @@ Partial Public Class frmPONew
 
         Catch err As Exception
             cMsgBoxOK("Ok", "Error Populating Employee Names.", "Error", False, False)
+        Finally
+            If myUserRST IsNot Nothing AndAlso myUserRST.State = ADODB.ObjectStateEnum.adStateOpen Then myUserRST.Close()
         End Try
     End Sub
     Private Sub UserCreditLimit()
@@ -391,9 +397,13 @@ Partial Public Class frmPONew
             myNewItem.SubItems.Add(txtCustName.Text)
             myNewItem.SubItems.Add(txtCustRef.Text)
             myNewItem.SubItems.Add(txtJobNo.Text)
-            ' An employee must be selected. With none, SelectedIndex is -1 and this indexing
-            ' throws outside any Try.
-            myNewItem.SubItems.Add(arrEMPNAME(cboxEmpName.SelectedIndex).SYSID)
+            ' An external line may have no employee selected (SelectedIndex -1); it then stores 0,
+            ' which matches no staff member.
+            If cboxEmpName.SelectedIndex >= 0 Then
+                myNewItem.SubItems.Add(arrEMPNAME(cboxEmpName.SelectedIndex).SYSID)
+            Else
+                myNewItem.SubItems.Add("0")
+            End If
             ' The user id, time and date are written twice, as two consecutive groups at fixed
             ' positions.
             myNewItem.SubItems.Add(Str(myDad.UserId))

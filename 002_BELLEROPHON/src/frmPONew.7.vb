@@ -65,7 +65,11 @@ Partial Public Class frmPONew
             txtIntorExt.Text = lviewItems.SelectedItems(0).SubItems(5).Text
             ' Unit value is the line's ex-VAT value divided by packs and by pack size, which
             ' reverses the multiplication done when the line is updated.
-            txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text) / CDec(lviewItems.SelectedItems(0).SubItems(32).Text)
+            If Val(lviewItems.SelectedItems(0).SubItems(32).Text) = 0 Then
+                txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text)
+            Else
+                txtItemValue.Text = CDec(lviewItems.SelectedItems(0).SubItems(6).Text) / CDec(lviewItems.SelectedItems(0).SubItems(2).Text) / CDec(lviewItems.SelectedItems(0).SubItems(32).Text)
+            End If
             txtVatable.Text = lviewItems.SelectedItems(0).SubItems(7).Text
             txtOurCode.Text = lviewItems.SelectedItems(0).SubItems(10).Text
             cboxEmpName.Text = lviewItems.SelectedItems(0).SubItems(11).Text
@@ -183,8 +187,13 @@ Partial Public Class frmPONew
             lviewItems.Items(myListViewPos).SubItems(15).Text = txtCustRef.Text
             lviewItems.Items(myListViewPos).SubItems(16).Text = txtJobNo.Text
             ' The employee SYSID is found by the combo's selected index, so the order of
-            ' cboxEmpName's items and arrEMPNAME must match.
-            lviewItems.Items(myListViewPos).SubItems(17).Text = arrEMPNAME(cboxEmpName.SelectedIndex).SYSID
+            ' cboxEmpName's items and arrEMPNAME must match. An external line with no employee
+            ' selected stores 0, as btnAddItem does.
+            If cboxEmpName.SelectedIndex >= 0 Then
+                lviewItems.Items(myListViewPos).SubItems(17).Text = arrEMPNAME(cboxEmpName.SelectedIndex).SYSID
+            Else
+                lviewItems.Items(myListViewPos).SubItems(17).Text = "0"
+            End If
             ' Stamps the line with the current user, time and date each time it is changed.
             lviewItems.Items(myListViewPos).SubItems(21).Text = Str(myDad.UserId)
             lviewItems.Items(myListViewPos).SubItems(22).Text = Format(Now, "HH:mm")  'Time

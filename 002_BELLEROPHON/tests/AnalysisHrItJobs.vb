@@ -505,6 +505,31 @@ Public Class AnalysisHrItJobs
         Assert.All(rows, Sub(r) Assert.Equal(Today.Year.ToString(), CStr(r("pYEAR"))))
     End Sub
 
+    ' Sales Analysis of the units alone names them on the chart's value axis.
+    <Fact>
+    Public Sub SalesAnalysisTitlesAChartOfUnitsAlone()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmSalesAnalysis)(s.OpenBehindGate("Analysis", "Sales Analysis"))
+        f.cbOrders.Checked = False
+        f.cbValue.Checked = False
+        f.cbUnits.Checked = True
+        f.cbYear.Text = Today.Year.ToString()
+        Assert.Empty(s.Saying(Sub() f.btRefresh.PerformClick()))
+        Assert.Equal("Number of Units", f.Chart1.ChartAreas(0).AxisY.Title)
+    End Sub
+
+    ' Sales Analysis's Copy, with no figure selected under the chart, copies nothing and says nothing.
+    <Fact>
+    Public Sub SalesAnalysisCopiesNothingWithNoFigureSelected()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmSalesAnalysis)(s.OpenBehindGate("Analysis", "Sales Analysis"))
+        f.cbData.Checked = True
+        f.cbYear.Text = Today.Year.ToString()
+        Assert.Empty(s.Saying(Sub() f.btRefresh.PerformClick()))
+        f.dgvData.ClearSelection()
+        Assert.Empty(s.Saying(Sub() f.CopyToClip.PerformClick()))
+    End Sub
+
     ' Analysis Relationships lists the divisions set up under Divisions/Customer Types.
     <Fact>
     Public Sub AnalysisRelationshipsListsTheDivisions()
@@ -566,6 +591,20 @@ Public Class AnalysisHrItJobs
         Dim y = Today.Year.ToString()
         Assert.Equal({"1|60|600|1|System|" & y, "2|40|400|1|System|" & y, "3|0|0|1|System|" & y},
                      Rows("SELECT PERIOD, TARGETPERC, TARGETCURR, STAFFMEMBER, DIVISION, YEAR FROM S3INDIVIDUALTARGETS WHERE TARGETNAME = ? AND PERIOD <= 3 ORDER BY PERIOD", "Spring push"))
+    End Sub
+
+    ' Performance Targets takes a period's percentage cleared in the grid as none: the totals follow.
+    <Fact>
+    Public Sub PerformanceTargetsTakesAClearedPercentageAsNone()
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Dim f = Session.Find(Of frmPerfTarg)(OpenFresh("Analysis", "Performance Targets", "Performance Targets"))
+        f.txtTarName.Text = "Summer push"
+        f.TextEdit1.Text = "1000"
+        Assert.Empty(s.Saying(Sub() f.SimpleButton1.PerformClick()))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 1", 60))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", 40))
+        s.Boxes.Run(Sub() f.gridViewPeriods.SetRowCellValue(0, "Period 2", DBNull.Value))
+        Assert.Equal({"60", "600"}, {CStr(f.gridViewPeriods.GetRowCellValue(0, "Total")), CStr(f.gridViewPeriods.GetRowCellValue(1, "Total"))})
     End Sub
 
     ' Performance Targets saves an individual's target for a member HR > Staff > New made (who has no

@@ -906,6 +906,150 @@ Public Class FinanceJobs
         Assert.Equal({day, day}, {CDate(rs.Fields(2).Value), CDate(rs.Fields(3).Value)})
     End Sub
 
+    ' Sales Orders > New Order: the default range "..." shut by its Close button, nothing picked,
+    ' says nothing and keeps the range and colour the order has; Update Order Info keeps them.
+    <Fact>
+    Public Sub SalesOrdersKeepsTheDefaultRangeWhenItsLookUpIsClosed()
+        NewCustomer("Pine Homes")
+        Dim f = KeyOrder("Pine Homes", "Kitchen 11")
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        Dim n = s.Boxes.Said.Count
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of frmPicker)().Where(Function(x) x.Visible).ToList()
+                                   d.btClose.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            s.Boxes.Run(Sub() f.btnLUDefRange.PerformClick())
+        Finally
+            t.Stop()
+        End Try
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({"Shaker", "Ivory"}, {f.txtDefRange.Text, f.txtDefCarcass.Text})
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Boxes.Said.Skip(n))
+        Dim rs = s.Sql("SELECT sDEFRANGE, sDEFCARC FROM s3ORDERINFO WHERE sORDERID = ?", ord)
+        Assert.Equal({"930004", "930005"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
+    ' A discount the customer has in Customers > Discounts (10% on product type 1, its time limit
+    ' ticked, from today to today) prices the order's lines keyed today: 10 off the list 100.
+    <Fact>
+    Public Sub SalesOrdersPricesALineWithTheCustomersDiscountOnItsLastDay()
+        Dim c = NewCustomer("Moss Kitchens")
+        Dim page = c.tcCustomers.SelectedTab
+        c.tcCustomers.SelectedTab = c.tpCustDisc
+        c.txtDisc.Text = "10"
+        c.chkboxProdType.Checked = True
+        s.Boxes.Run(Sub() Session.Invoke(c.cboxProdType, "OnDropDown", EventArgs.Empty))
+        c.cboxProdType.SelectedItem = "1"
+        c.chkboxTimeLimit.Checked = True
+        c.dtpEndDate.Value = Today
+        c.dtpStartDate.Value = Today
+        Assert.Equal({"Add This Discount To The Customer?"}, s.Clicking(c.btnAddDisc))
+        c.tcCustomers.SelectedTab = page   ' (back to the page the next customer is keyed on)
+        Dim ord = CInt(KeyOrder("Moss Kitchens", "Kitchen 12").lblORDERNO.Text.Substring(2))
+        Dim rs = s.Sql("SELECT sLIST, sTOTALDISC FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 930002)
+        Assert.Equal({100.0, 10.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
+    End Sub
+
+    ' The order screen's Acknowledgement with Print ticked (the report of the customer's type,
+    ' ORDACK-TRADE, imported in Report Store) prints it for the live order (no printer here: the
+    ' report is written to a file) and notes the print in the order's internal notes.
+    <Fact>
+    Public Sub SalesOrdersPrintsTheAcknowledgementAndNotesIt()
+        Dim ord = LiveOrder("Reed Homes", "Kitchen 13")
+        Dim rep = EnterReport("ORDACK-TRADE")
+        Dim m = Session.Find(Of frmSalesOrds)(s.OpenBehindGate("Finance", "Sales Orders"))
+        s.Boxes.Run(Sub() m.bbiNewOrder.PerformClick())
+        Dim f = Session.Find(Of frmSalesNew)(m.xtcSalesOrders.SelectedTabPage)
+        Assert.Equal("SO" & ord, f.lblORDERNO.Text)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpPricing)
+        f.chkboxPrintAck.Checked = True
+        Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "agRPT" & rep & ".pdf")
+        IO.File.Delete(pdf)
+        Assert.Empty(s.Clicking(f.btnAck))
+        Assert.Contains("{s3ORDERS.SYSID} = " & ord & " ", IO.File.ReadAllText(pdf))
+        Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+    End Sub
+
+    ' Sales Orders > New Order: a worktop sold by length, keyed after one sold by area was looked up
+    ' (each a worktop of the range and colour, as Stock Records saves it), is added with its length
+    ' alone, its depth 0.
+    <Fact>
+    Public Sub SalesOrdersAddsAWorktopByLengthAfterOneByArea()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939010, "14", "WORKTOPS")
+        For Each w In {({"939011", "WTAREA", "A"}), ({"939012", "WTLEN", "L"})}
+            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sSOLDBY) VALUES (?, ?, ?, ?, ?, ?, ?)", CInt(w(0)), CInt(w(0)), w(1), "Worktop", "Worktop", 939010, w(2))
+            Sellable(CInt(w(0)), 50)
+        Next
+        NewCustomer("Oak Homes")
+        Dim f = KeyOrder("Oak Homes", "Kitchen 6")
+        f.txtItem.Text = "WTAREA"
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+        f.txtWtopLen.Text = "2"
+        Dim n = s.Boxes.Said.Count
+        s.KeyLine(f, "WTLEN", "1")
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim rs = s.Sql("SELECT sLENGTH, sWIDTH FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", CInt(f.lblORDERNO.Text.Substring(2)), 939012)
+        Assert.Equal({2.0, 0.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
+    End Sub
+
+    ' Sales Orders > New Order: an assembly line amended to a cabinet (double-clicked in the list, its
+    ' code typed over and the box left, Update Item) moves its price from the order's assembly total to its
+    ' furniture total.
+    <Fact>
+    Public Sub SalesOrdersAmendsAnAssemblyLineToACabinet()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939020, "18", "ASSEMBLY")
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939021, 939021, "ASM1", "Assembly", "Assembly", 939020)
+        Sellable(939021, 30)
+        NewCustomer("Rowan Homes")
+        Dim f = KeyOrder("Rowan Homes", "Kitchen 7", more:={"ASM1", "1"})
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        Dim totals = Function()
+                         Dim rs = s.Sql("SELECT sFURN, sCARR FROM s3ORDERPRICE WHERE sORDERNO = ?", ord)
+                         Return {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)}
+                     End Function
+        Assert.Equal({300.0, 30.0}, totals())
+        Dim n = s.Boxes.Said.Count
+        f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(2).Text = "ASM1").Selected = True
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewItems, {EventArgs.Empty}))
+        f.txtItem.Text = "WALL500"
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtItem, {EventArgs.Empty}))
+        s.Boxes.Run(Sub() f.btnUpdateItem.PerformClick())
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal({400.0, 0.0}, totals())
+    End Sub
+
+    ' Sales Orders > New Order under a regional setting that writes a decimal comma (French): a line
+    ' priced 99.50 is saved at that price, and the order's furniture total with it.
+    <Fact>
+    Public Sub SalesOrdersSavesALineUnderADecimalCommaSetting()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939031, 939031, "TALL600", "Tall unit 600", "Tall 600", 930001)
+        Sellable(939031)
+        s.Sql("INSERT INTO s3STOCKRANGECOSTING (SYSID, sSTOCKID, sRANGEID, sLISTPRICE, sCOSTPRICE) VALUES (?, ?, ?, ?, ?)", 939331, 939031, 930004, 99.5, 50)
+        NewCustomer("Tarn Homes")
+        Dim f = KeyOrder("Tarn Homes", "Kitchen 8")
+        Dim n = s.Boxes.Said.Count
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            s.KeyLine(f, "TALL600", "1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        Assert.Equal(99.5, CDbl(s.Sql("SELECT sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? AND sITEM = ?", ord, 939031).Fields(0).Value))
+        Assert.Equal(399.5, CDbl(s.Sql("SELECT sFURN FROM s3ORDERPRICE WHERE sORDERNO = ?", ord).Fields(0).Value))
+    End Sub
+
     ' Purchasing > Cost Centres: a new cost centre is added (one of a code in use is refused) and
     ' assigned to the buyer picked in the staff list.
     <Fact>

@@ -145,6 +145,281 @@ Public Class HelpdeskJobs
         Assert.Contains("Report Saved Successfully", SaveAs(f, "Closed jobs"))
     End Sub
 
+    ' Report Creation Tool: the formula of a new running total's evaluation (Running Totals, New,
+    ' Evaluate by Formula), its condition keyed on the calculator (cell, keys, Save, Save); gives
+    ' what the evaluation's box then shows, and what the boxes said.
+    Private Function EvaluationFormula(ByVal ParamArray keys() As String) As Tuple(Of String, List(Of String))
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.Boxes.Run(Sub() Session.Reveal(f.bttnNewTotal))
+        s.Clicking(f.bttnNewTotal)
+        f.comboTotEvalType.SelectedItem = "Formula"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim n = s.Boxes.Said.Count
+        s.WithDialog(Of frmReportFormula)(Sub() press.Invoke(f.bttnEditEval, {f.bttnEditEval.Properties.Buttons(0)}),
+            Sub(d)
+                Session.Invoke(Session.Find(Of DataGridView)(d.gridFormulaDetail), "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Dim calc = Session.All(Of DevExpress.XtraEditors.SimpleButton)(d.PopupContainerControl1)
+                For Each k In keys
+                    calc.Single(Function(b) b.Text = k).PerformClick()
+                Next
+                d.bttnPopupSave.PerformClick()
+                d.bttnSaveFormula.PerformClick()
+            End Sub)
+        Return Tuple.Create(f.bttnEditEval.Text, s.Boxes.Said.Skip(n).Where(Function(x) x <> "There was an error refreshing the field list.").ToList())
+    End Function
+
+    ' The Report Creation Tool's formula keeps a decimal as keyed, zeros after the point and all.
+    <Fact>
+    Public Sub ReportCreationToolKeepsTheZerosOfADecimal()
+        Dim r = EvaluationFormula("1", ".", "0", "0", "5")
+        Assert.Empty(r.Item2)
+        Assert.Equal("1.005", r.Item1)
+    End Sub
+
+    ' The Report Creation Tool's formula dialog refuses a formula it cannot solve (a stray ")"), and
+    ' the running total does not take it.
+    <Fact>
+    Public Sub ReportCreationToolRefusesAFormulaItCannotSolve()
+        Dim r = EvaluationFormula("1", ")")
+        Assert.Equal({"The formula is not valid."}, r.Item2)
+        Assert.Equal("", r.Item1)
+    End Sub
+
+    ' The Report Creation Tool's Relationships tab, with the rows its tests add to the report tables
+    ' taken out again afterwards.
+    Private Sub WithRelations(ByVal work As Action(Of frmReportRelations))
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageRelationships)
+        Try
+            work(Session.Find(Of frmReportRelations)(f.tabpageRelationships))
+        Finally
+            For Each t In {"agREPORTFIELDSPARAM", "agREPORTFIELDSDET", "agREPORTLINKS"}
+                s.Sql("DELETE FROM " & t)
+            Next
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE sFRFIELD = ?", "Staff Name")
+        End Try
+    End Sub
+
+    ' A report field on a table (Relationships, Report Fields: name, table, field, Add), focused.
+    Private Sub AddStaffNameField(ByVal r As frmReportRelations)
+        r.comboFieldTable.SelectedItem = "s3STAFF"
+        r.comboFieldField.SelectedItem = "FORENAME"
+        r.txtFrName.EditValue = "Staff Name"
+        s.Clicking(r.bttnAddField)
+        r.gridviewFields.FocusedRowHandle = RowOf(r.gridviewFields, "sFRFIELD", "Staff Name")
+    End Sub
+
+    ' Relationships: removing a link (Links, Remove, Yes) that a report field uses takes the link
+    ' and the field's use of it away.
+    <Fact>
+    Public Sub ReportRelationsRemovesALinkAndTheFieldsUseOfIt()
+        WithRelations(Sub(r)
+                          s.Clicking(r.bttnAddLink)
+                          r.comboTable1.SelectedItem = "agHELPDESKJOBS" : r.comboField1.SelectedItem = "iASSIGNEDTO"
+                          r.comboTable2.SelectedItem = "s3STAFF" : r.comboField2.SelectedItem = "SYSID"
+                          Assert.Empty(s.Clicking(r.bttnSaveLink))
+                          AddStaffNameField(r)
+                          r.gridviewAddLink.FocusedRowHandle = RowOf(r.gridviewAddLink, "Table 2", "agHELPDESKJOBS")
+                          Assert.Empty(s.Clicking(r.bttnAddFieldLink))
+                          Assert.Equal(1, r.gridviewFieldLinks.RowCount)
+                          r.gridviewLinks.FocusedRowHandle = 0
+                          Assert.Equal({"Remove the selected link?"}, s.Clicking(r.bttnRemoveLink))
+                          Assert.Equal(0, r.gridviewLinks.RowCount)
+                          Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agREPORTLINKS"))
+                          Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agREPORTFIELDSDET"))
+                      End Sub)
+    End Sub
+
+    ' Relationships: a report field's parameter entered a second time, the same in every part, is
+    ' refused.
+    <Fact>
+    Public Sub ReportRelationsRefusesTheSameParameterTwice()
+        WithRelations(Sub(r)
+                          AddStaffNameField(r)
+                          Session.Reveal(r.bttnAddParameter)
+                          r.comboTableParam.SelectedItem = "s3STAFF"
+                          r.comboFieldParam.SelectedItem = "FORENAME"
+                          r.comboOperationParam.SelectedItem = "Equal To"
+                          r.txtValParam.EditValue = "Ann"
+                          Assert.Empty(s.Clicking(r.bttnAddParameter))
+                          r.comboTableParam.SelectedItem = "s3STAFF"
+                          r.comboFieldParam.SelectedItem = "FORENAME"
+                          r.txtValParam.EditValue = "Ann"
+                          Assert.Equal({"Parameter already exists."}, s.Clicking(r.bttnAddParameter))
+                          Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agREPORTFIELDSPARAM"))
+                      End Sub)
+    End Sub
+
+    ' The names of the reports kept in agREPORTS.
+    Private Function ReportNames() As List(Of String)
+        Dim names As New List(Of String)
+        Dim rs = s.Sql("SELECT sFILENAME FROM agREPORTS")
+        Do Until rs.EOF
+            names.Add(CStr(rs.Fields("sFILENAME").Value))
+            rs.MoveNext()
+        Loop
+        Return names
+    End Function
+
+    ' Report Creation Tool: new reports saved under these names (the last one stays open), then
+    ' the Report Maintenance tab with its grid sorted by report name.
+    Private Function MaintenanceSortedBy(ByVal order As DevExpress.Data.ColumnSortOrder, ByVal ParamArray names() As String) As frmReports2
+        Dim f As frmReports2 = Nothing
+        For Each name In names
+            f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+            Assert.Contains("Report Saved Successfully", SaveAs(f, name))
+        Next
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportMaintenance)
+        f.gridviewReportsMaint.Columns("sFILENAME").SortOrder = order
+        Return f
+    End Function
+
+    ' Report Maintenance, its grid sorted Z to A: Remove (Yes) takes away the focused report only.
+    <Fact>
+    Public Sub ReportMaintenanceRemovesTheFocusedReportOfASortedGrid()
+        Dim f = MaintenanceSortedBy(DevExpress.Data.ColumnSortOrder.Descending, "Xray jobs", "Zulu jobs", "Yankee jobs")
+        f.gridviewReportsMaint.FocusedRowHandle = RowOf(f.gridviewReportsMaint, "sFILENAME", "Zulu jobs")
+        Assert.Equal({"Permamently remove the selected report?"}, s.Saying(Sub() f.bttnRemoveReport.PerformClick()))
+        Dim names = ReportNames()
+        Assert.DoesNotContain("Zulu jobs", names)
+        Assert.Contains("Xray jobs", names)
+        Assert.Contains("Yankee jobs", names)
+    End Sub
+
+    ' Report Maintenance, its grid sorted A to Z: a name typed in Rename goes to the focused report.
+    <Fact>
+    Public Sub ReportMaintenanceRenamesTheFocusedReportOfASortedGrid()
+        Dim f = MaintenanceSortedBy(DevExpress.Data.ColumnSortOrder.Ascending, "Bravo jobs", "Alpha jobs", "Charlie jobs")
+        f.gridviewReportsMaint.FocusedRowHandle = RowOf(f.gridviewReportsMaint, "sFILENAME", "Alpha jobs")
+        f.bttnEditRenameReport.Text = "Delta jobs"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Empty(s.Saying(Sub() press.Invoke(f.bttnEditRenameReport, {f.bttnEditRenameReport.Properties.Buttons(0)})))
+        Dim names = ReportNames()
+        Assert.DoesNotContain("Alpha jobs", names)
+        Assert.Contains("Delta jobs", names)
+        Assert.Contains("Bravo jobs", names)
+    End Sub
+
+    ' Report Creation Tool: a new calculated formula typed as "(12" with the point key pressed by
+    ' mistake, then ")", reads "(12)".
+    <Fact>
+    Public Sub ReportCreationToolDropsAPendingPointBeforeABracket()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit)
+        s.Boxes.Run(Sub() f.tabControlEdit.SelectedTabPage = f.tabPageFormulae)
+        f.txtNewFormula.Text = "Margin"
+        s.Boxes.Run(Sub() f.bttnNewFormula.PerformClick())
+        ' (a double click on the formula's detail row opens its calculator)
+        Dim n = s.Boxes.Said.Count
+        s.Boxes.Run(Sub() Invoke(f.gridviewFormulaDetail, "CellDoubleClicked", New DataGridViewCellEventArgs(0, 0)))
+        For Each key In {f.bttnCalcLBracket, f.bttnCalc1, f.bttnCalc2, f.bttnCalcPoint, f.bttnCalcRBracket}
+            s.Boxes.Run(Sub() key.PerformClick())
+        Next
+        Assert.Empty(s.Boxes.Said.Skip(n))
+        Assert.Equal("(12)", f.txtCalc.Text)
+    End Sub
+
+    ' Report Creation Tool: a running total (Count of a field) evaluated on a change of that field
+    ' keeps the field when the report is saved.
+    <Fact>
+    Public Sub ReportCreationToolSavesTheEvaluationFieldOfARunningTotal()
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900005, "iASSIGNEDTO", "Assigned To", "agHELPDESKJOBS")
+        ' (the field is taken out again at the end: ReportCreationToolOffersTheReportFields expects its own field alone)
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+            s.Boxes.Run(Sub() f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit)
+            s.Boxes.Run(Sub() f.tabControlEdit.SelectedTabPage = f.XtraTabPage2)
+            s.Boxes.Run(Sub() f.bttnNewTotal.PerformClick())
+            f.comboboxTotalType.SelectedItem = "Count"
+            f.radiogroupTotal.SelectedIndex = 0
+            Dim fields = DirectCast(f.lookupTotal.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
+            f.lookupTotal.ItemIndex = fields.FindIndex(Function(r) CStr(r("sFRFIELD")) = "Assigned To")
+            f.comboTotEvalType.SelectedItem = "Change Of Field"
+            f.lookupFieldTotEval.ItemIndex = f.lookupTotal.ItemIndex
+            s.Boxes.Run(Sub() f.bttnAddTotal.PerformClick())
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Jobs per engineer"))
+            Dim rs = s.Sql("SELECT t.sEVALTYPE, t.sEVALFIELDNAME FROM agREPORTTOTALS t JOIN agREPORTS r ON t.iREPORTID = r.SYSREPORTS WHERE r.sFILENAME = ?", "Jobs per engineer")
+            Assert.Equal("Change Of Field", CStr(rs.Fields("sEVALTYPE").Value))
+            Assert.Equal("iASSIGNEDTO", Convert.ToString(rs.Fields("sEVALFIELDNAME").Value))
+        Finally
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900005)
+        End Try
+    End Sub
+
+    ' Report Creation Tool: a selection condition edited (a second value added) and saved stays one
+    ' condition in the list.
+    <Fact>
+    Public Sub ReportCreationToolEditsASelectionInPlace()
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900011, "iTYPE", "Job Type", "agHELPDESKJOBS")
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            Dim view = DirectCast(f.gridSelection.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim addValue = Sub(v As String)
+                               f.bttnAddOp.Text = v
+                               press.Invoke(f.bttnAddOp, {f.bttnAddOp.Properties.Buttons(0)})
+                           End Sub
+            s.Boxes.Run(Sub()
+                            ToolButton(f, "New").PerformClick()
+                            f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                            f.tabControlEdit.SelectedTabPage = f.XtraTabPage1
+                        End Sub)
+            Dim said = s.Saying(Sub()
+                                    f.bttnAddSelection.PerformClick()
+                                    f.lookupFieldSubject.Text = "Job Type"
+                                    f.comboOperation.Text = "Equal To"
+                                    addValue("5")
+                                    f.bttnSaveSelection.PerformClick()
+                                    view.FocusedRowHandle = 0
+                                    f.bttnEditSelection.PerformClick()
+                                    addValue("7")
+                                    f.bttnSaveSelection.PerformClick()
+                                End Sub)
+            ' (the designer stand-in has no designer host, so the field list cannot be refreshed)
+            Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+            Assert.Equal(1, view.RowCount)
+            Assert.Equal("Job Type", CStr(view.GetRowCellValue(0, "Field")))
+        Finally
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900011)
+        End Try
+    End Sub
+
+    ' Report Creation Tool: a number typed on the formula calculator as 1 . 0 5 is kept as 1.05, as
+    ' the formula shows when opened again.
+    <Fact>
+    Public Sub ReportCreationToolKeepsADecimalTypedInAFormula()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        Dim typed As String = Nothing
+        s.Boxes.Run(Sub()
+                        ToolButton(f, "New").PerformClick()
+                        f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                        f.tabControlEdit.SelectedTabPage = f.tabPageFormulae
+                    End Sub)
+        Dim said = s.Saying(Sub()
+                                f.txtNewFormula.Text = "Rate"
+                                f.radiogroupFormula.SelectedIndex = 0
+                                f.bttnNewFormula.PerformClick()
+                                ' (a double click on the formula's row opens the calculator)
+                                Dim rows = Session.Find(Of DataGridView)(f.gridFormulaDetail)
+                                Dim detail = rows.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.Tag Is f.gridviewFormulaDetail.Columns("Detail")).Index
+                                Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                For Each b In {f.bttnCalc1, f.bttnCalcPoint, f.bttnCalc0, f.bttnCalc5}
+                                    b.PerformClick()
+                                Next
+                                typed = f.txtCalc.Text
+                                f.bttnSaveFormula.PerformClick()
+                                f.gridviewFormulae.FocusedRowHandle = 0
+                                f.bttnFormulaEdit.PerformClick()
+                            End Sub)
+        Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+        Assert.Equal("1.05", typed)
+        Assert.Equal("1.05", f.txtCalc.Text)
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
@@ -207,6 +482,38 @@ Public Class HelpdeskJobs
         Finally
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    ' Report Store gives a report group the ticked reports: with one of them in the group already,
+    ' the other is added and unticked, and only the one left ticked is said to be not added.
+    <Fact>
+    Public Sub ReportStoreUnticksTheReportsItAddsToAGroup()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "HelpdeskJobs " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
+        Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
+        For Each name In {"Open jobs", "Closed jobs"}
+            Dim report = IO.Path.Combine(folder, name & ".rpt")
+            IO.File.WriteAllText(report, name)
+            Assert.Empty(s.WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
+            IO.File.Delete(report)
+        Next
+        s.Boxes.Run(Sub() store.xtcReports.SelectedTabPage = store.xtpRepGroups)
+        store.btnCreateGroup.Text = "Job reports"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        s.Boxes.Run(Sub() press.Invoke(store.btnCreateGroup, {store.btnCreateGroup.Properties.Buttons(0)}))
+        store.gvReportGroups.FocusedRowHandle = RowOf(store.gvReportGroups, "Group Name", "Job reports")
+        s.Boxes.Run(Sub() store.XtraTabControl1.SelectedTabPage = store.XtraTabPage2)
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick", True)
+        Assert.Empty(s.Saying(Sub() store.btnAssignRepsToGroup.PerformClick()))
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick", True)
+        store.gvReports.SetRowCellValue(RowOf(store.gvReports, "Report Name", "Closed jobs"), "Tick", True)
+        Assert.Equal({"The remaining ticked reports were not added as they are already assigned to the group or they are classified as 'System Reports'."},
+                     s.Saying(Sub() store.btnAssignRepsToGroup.PerformClick()))
+        Assert.False(CBool(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Closed jobs"), "Tick")))
+        Assert.True(CBool(store.gvReports.GetRowCellValue(RowOf(store.gvReports, "Report Name", "Open jobs"), "Tick")))
+        Assert.Equal(2, store.gvRepsInGroup.RowCount)
     End Sub
 
     ' Help Desk logs a new job as the user fills it in (New, the boxes, Add): the job is saved and

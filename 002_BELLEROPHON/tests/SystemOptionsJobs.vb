@@ -349,6 +349,21 @@ Public Class SystemOptionsJobs
         Assert.Equal(1, f.gvReportGroups.RowCount)
     End Sub
 
+    ' Report Store's Remove Duplicate Suppliers first backs the supplier links up under the
+    ' minute's name; run again within that minute, the backup fails: the screen says so, and its
+    ' Convert button is left usable.
+    <Fact>
+    Public Sub ReportStoreRemoveDuplicateSuppliersRunTwiceInAMinute()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmReportStore1)(m, m.bbiRepStore)
+        If Now.Second > 50 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnRemDupSuppliers)))
+        Assert.Equal("Done. 0 products in ranges, 0 records removed. 0 errors.", f.lblStat.Text)
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnRemDupSuppliers)))
+        Assert.StartsWith("Backup failed: ", f.lblStat.Text)
+        Assert.True(f.SimpleButton3.Enabled)
+    End Sub
+
     ' Users (which this edition hides) starts a user for a staff member without one, suggesting a
     ' user name from their name. (Its Access Level list has no levels to pick: the screen fills none.)
     <Fact>
@@ -442,6 +457,18 @@ Public Class SystemOptionsJobs
                       "Are you sure you want to run the SQL command?"}, s.Boxes.Said.Skip(n))
         Assert.Equal("Administration", CStr(f.gvData.GetRowCellValue(0, "DEPARTMENT")))
         Assert.Equal("1 records.", f.lblRowCount.Text)
+    End Sub
+
+    ' SQL Script Tool runs a table's creation once: it says the command ran, and the table is there.
+    <Fact>
+    Public Sub SqlScriptToolCreatesATableOnce()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmSQLTool)(m, m.bbiSQLTool)
+        Dim n = s.Boxes.Said.Count
+        f.meSQL.Text = "CREATE TABLE agSCRIPTNOTES (sNOTE nvarchar(50))"
+        s.Boxes.Run(Sub() f.bbiRunSQL.PerformClick())
+        Assert.Equal({"Are you sure you want to run the SQL command?", "The SQL command ran successfully. 0 rows were affected."}, s.Boxes.Said.Skip(n))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM agSCRIPTNOTES"))
     End Sub
 
     ' System Keys: activating sends the keys to the activation service, whose stand-in refuses
