@@ -107,9 +107,9 @@ Public Class frmSQLTool
             If nRtn < 0 Then
                 ' The command returned data so we need to populate the grid
                 Try
-                    ShowDataGrid(dtRows)
-                    ' Errors from either step are swallowed here. PopColList reports its own
-                    ' failures.
+                    PopDataGrid(dtRows)
+                    ' Errors from either step are swallowed here. PopDataGrid and PopColList
+                    ' report their own failures.
                     PopColList()
                 Catch ex As Exception
                 End Try
@@ -151,15 +151,11 @@ Public Class frmSQLTool
 
 
     End Sub
-    Private Sub PopDataGrid(ByVal mySQL As String)
+    Private Sub PopDataGrid(ByVal dt As DataTable)
         Cursor.Current = Cursors.WaitCursor
 
         Try
             gvData.Columns.Clear()
-            Dim myOleDapter As New OleDb.OleDbDataAdapter(mySQL, myDad.myOleConnection)
-            Dim dt As New DataTable("Data")
-
-            myOleDapter.Fill(dt)
             gcData.DataSource = dt
             lblRowCount.Text = gvData.RowCount.ToString & " records."
 
@@ -175,14 +171,6 @@ Public Class frmSQLTool
 
         Cursor.Current = Cursors.Default
 
-    End Sub
-    Private Sub ShowDataGrid(ByVal dt As DataTable)
-        gvData.Columns.Clear()
-        gcData.DataSource = dt
-        lblRowCount.Text = gvData.RowCount.ToString & " records."
-        If gvData.RowCount = 0 Then
-            cMsgBoxOK("Ok", "There were no records returned. Please check your SQL text and ensure there is no 'USE' command at the beginning.", "No records", False, False)
-        End If
     End Sub
     Private Sub meSQL_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles meSQL.KeyDown
 
