@@ -405,7 +405,6 @@ Partial Public Class frmReports2
                 ' an operator fill that same operation.
                 If Not temp.m Is Nothing Then
                     If blnPoint = True Then
-                        Dim dbl As Double
                         temp.Number = temp.Number.ToString + "." + sender.text
 
                         Me.txtCalc.Text = Mid(Me.txtCalc.Text, 1, Me.txtCalc.Text.Length - 1) & sender.text.ToString
@@ -430,7 +429,6 @@ Partial Public Class frmReports2
                 ElseIf temp.Number <> Nothing Then
 
                     If blnPoint = True Then
-                        Dim dbl As Double
                         temp.Number = temp.Number.ToString + "." + sender.text
                         Me.txtCalc.Text = Mid(Me.txtCalc.Text, 1, Me.txtCalc.Text.Length - 1) + sender.text
                         blnPoint = False
