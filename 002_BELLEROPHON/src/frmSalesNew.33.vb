@@ -8,7 +8,7 @@ Partial Public Class frmSalesNew
 
     Private Sub btnCopyFromCust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopyFromCust.Click
         Dim strFields As String
-        Dim rsAddress As ADODB.Recordset
+        Dim rsAddress As ADODB.Recordset = Nothing
         Dim strTables As String, strSQLKey As String
 
         Try
@@ -77,6 +77,12 @@ Partial Public Class frmSalesNew
 
             ' Any failure, including a missing column in the recordset, shows this one message.
             cMsgBoxOK("Ok", "There was an Error Copying the Details.", "Error", False, False)
+
+        Finally
+
+            If rsAddress IsNot Nothing AndAlso rsAddress.State = ADODB.ObjectStateEnum.adStateOpen Then
+                rsAddress.Close()
+            End If
 
         End Try
 
