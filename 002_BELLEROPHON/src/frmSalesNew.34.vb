@@ -210,7 +210,7 @@ Partial Public Class frmSalesNew
         End Try
 
         Dim lNewType As Long = s3GBCode.GetNewSeed(myDad)
-        sSQL = "INSERT INTO s3ORDERTYPE SELECT " & lNewInfo.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & _
+        sSQL = "INSERT INTO s3ORDERTYPE SELECT " & lNewType.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & _
             NoIns.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & sOrderID
         oCmd.CommandText = sSQL
         Try
@@ -252,7 +252,7 @@ Partial Public Class frmSalesNew
             End If
             ' bShowMsg is False so a whole order can be checked without a message box per line. A
             ' failed check skips the line and adds the returned text to the error list.
-            Dim sChk As String = CheckRangeCarc(oMyItems.Fields("sITEM").Value.ToString, oMyItems.Fields("sRANGE").Value.ToString, cC, False)
+            Dim sChk As String = CheckRangeCarc(oMyItems.Fields("sITEM").Value.ToString, rng, cC, False)
             If sChk = "OK" Then
                 ' Each copied line gets a fresh SYSID, the chosen range, colour and handles, 0 in
                 ' the two fields after sLENGTH, and the current VAT constant. Prices are left for
@@ -473,6 +473,7 @@ Partial Public Class frmSalesNew
                 Cursor.Current = Cursors.Default
             Catch exp As Exception
                 s3GBCode.cMsgBoxOK("Ok", "Error Checking Code Exists.", "Error")
+                sRet = myItemCode & " : Error checking code"
             End Try
         End If
         Return sRet
@@ -492,8 +493,8 @@ Partial Public Class frmSalesNew
             End If
 
         Else
-            i = ShowLookUp("SELECT cNAME,cCODE,SYSID FROM s3COLOURS WHERE cCODE LIKE '%" & s3GBCode.CheckString(Me.txtDefWorktop.Text) & "%' " & _
-            "OR cNAME LIKE '%" & s3GBCode.CheckString(Me.txtDefWorktop.Text) & "%' AND cAVAILABLE='True' ORDER BY cCODE ASC", _
+            i = ShowLookUp("SELECT cNAME,cCODE,SYSID FROM s3COLOURS WHERE (cCODE LIKE '%" & s3GBCode.CheckString(Me.txtDefWorktop.Text) & "%' " & _
+            "OR cNAME LIKE '%" & s3GBCode.CheckString(Me.txtDefWorktop.Text) & "%') AND cAVAILABLE='True' ORDER BY cCODE ASC", _
              "Colour,Code,ID", Me.txtDefWorktop)
             If Not i = Nothing Then
                 Me.iDefWorktopID = i
