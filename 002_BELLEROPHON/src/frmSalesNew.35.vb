@@ -69,7 +69,7 @@ Partial Public Class frmSalesNew
             LT1 = CStr(objcmd.ExecuteScalar)
             objcmd.CommandText = SQL2
             LT2 = CStr(objcmd.ExecuteScalar)
-            If Val(Mid(LT1, InStr(LT1, "=") + 1, InStr(LT1, "Days") - (InStr(LT1, "=") + 1))) > Val(Mid(LT2, InStr(LT2, "=") + 1, InStr(LT2, "Days") - (InStr(LT2, "=") + 1))) Then
+            If (LT2 = "" AndAlso LT1 <> "") OrElse Val(Mid(LT1, InStr(LT1, "=") + 1, InStr(LT1, "Days") - (InStr(LT1, "=") + 1))) > Val(Mid(LT2, InStr(LT2, "=") + 1, InStr(LT2, "Days") - (InStr(LT2, "=") + 1))) Then
                 LongestLT = LT1
             Else
                 LongestLT = LT2
@@ -397,7 +397,7 @@ Partial Public Class frmSalesNew
 
         If Trim(txtIntNote.Text) <> "" Then
             Try
-                Dim myF As New Form
+                Using myF As New Form
                 Dim myT As New TextBox
 
                 myT.ScrollBars = ScrollBars.Vertical
@@ -419,6 +419,7 @@ Partial Public Class frmSalesNew
                 myF.StartPosition = FormStartPosition.CenterScreen
                 myF.Text = "Internal Notes"
                 myF.ShowDialog()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -448,7 +449,7 @@ Partial Public Class frmSalesNew
 
     Private Sub btnFindText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindText.Click
         Dim sNotesClause As String = ""
-        Dim sSearchString As String = CheckString(txtSearchText.Text)
+        Dim sSearchString As String = txtSearchText.Text
         Dim sDateRes As String = ""
         Dim sOrderBy As String = ""
         If rbOrdDate.Checked = True Then
