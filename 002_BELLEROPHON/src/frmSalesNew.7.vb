@@ -207,9 +207,9 @@ Partial Public Class frmSalesNew
     End Sub
     Private Sub PopAddressLISTView(ByVal myListView As ListView, ByVal mySQLFilter As String, ByVal myPanel As Panel, ByVal myBtn As Button, ByVal myLabel As Label)
         'This sub routine populates the list view which contains the address found by the Post Code search.
+        Dim rs As New ADODB.Recordset
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim rs As New ADODB.Recordset
             Dim i As Integer
             Dim myCode As String
             ' Columns are added in the order PCD, STR, DLO, TWN, CTT. The Use buttons read
@@ -240,6 +240,11 @@ Partial Public Class frmSalesNew
             Cursor.Current = Cursors.Default
             rs.Close()
         Catch ex As Exception
+            If (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                rs.Close()
+            End If
+            myBtn.Enabled = True
+            Cursor.Current = Cursors.Default
             s3GBCode.cMsgBoxOK("Ok", "Error Populating List of Post Codes.", "Error", False, False)
         End Try
     End Sub
@@ -276,6 +281,7 @@ Partial Public Class frmSalesNew
         If rs.RecordCount > 0 Then
             myOutput = rs.Fields("SYSID").Value
         End If
+        rs.Close()
         Return myOutput
     End Function
     Private Sub cboxContactTitleDel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
