@@ -301,7 +301,7 @@ Partial Public Class frmSalesNew
                             iItemCarcassID = rs.Fields("COLOURID").Value
                             lblSTOCKID.Text = rs.Fields("STOCKID").Value
                             lblListPrice.Text = rs.Fields("LISTPRICE").Value
-                            lblITEMTYPEID.Text = CStr(s3GBCode.FixNullInt(rs.Fields("sTYPECODE").Value))
+                            lblITEMTYPEID.Text = s3GBCode.FixNull(rs.Fields("sTYPECODE").Value)
                             lblITEMLENGTH.Text = s3GBCode.FixNull(rs.Fields("LENGTH").Value)
                             btnAddItem.Enabled = True
                             sResult = "OK"
@@ -438,6 +438,8 @@ Partial Public Class frmSalesNew
                 rs.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                If rs IsNot Nothing AndAlso rs.State <> CInt(ObjectStateEnum.adStateClosed) Then rs.Close()
+                Cursor.Current = Cursors.Default
                 s3GBCode.cMsgBoxOK("Ok", "Error Checking Code Exists.", "Error", False, False)
             End Try
         End If
@@ -445,7 +447,7 @@ Partial Public Class frmSalesNew
         ' The block checks run only on a single clean match. Both can fire and show two messages,
         ' but only the product block clears the item fields.
         If sResult = "OK" Then
-            If IsItemTypeBlocked(lblSTOCKID.Text, myRange) Then
+            If IsItemTypeBlocked(lblSTOCKID.Text, If(myRange = "", txtItemRange.Text, myRange)) Then
                 sResult = "ERROR"
                 s3GBCode.cMsgBoxOK("Ok", "The Item Type/Sub Type for a '" & myItemCode & "' has been blocked against the Range you are ordering for.", "Item Type Blocked", False, False)
             End If
