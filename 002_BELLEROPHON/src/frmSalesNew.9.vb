@@ -478,7 +478,7 @@ Partial Public Class frmSalesNew
         ' The outer join keeps the stock row even without a matching type; an unknown stock ID
         ' returns 0.
         objRecType = GetData("s3STOCKTYPES RIGHT OUTER JOIN s3STOCKDESCRIPTION ON s3STOCKTYPES.SYSID = s3STOCKDESCRIPTION.sSTOCKTYPE", "*", "s3STOCKDESCRIPTION.sSTOCKID=" & myStockID.ToString)
-        If objRecType.RecordCount > 0 Then
+        If objRecType.RecordCount > 0 AndAlso Not IsDBNull(objRecType.Fields("sTYPECODE").Value) Then
             GetItemType = CShort(objRecType.Fields("sTYPECODE").Value.ToString)
         End If
         objRecType.Close()
