@@ -122,7 +122,12 @@ Public Class frmSalesOrders
 			Me.tcSalesOrders.SelectedIndex = Me.tcSalesOrders.TabCount - 1
 			frm.FormStart()
 		Else
-			SelectTabPage(tcSalesOrders, "Customers")
+			For Each tp As TabPage In tcSalesOrders.TabPages
+				If tp.Controls.Count > 0 AndAlso TypeOf tp.Controls(0) Is frmCustomers Then
+					tcSalesOrders.SelectedTab = tp
+					Exit For
+				End If
+			Next
 		End If
 	End Sub
 
@@ -231,7 +236,12 @@ Public Class frmSalesOrders
                 Me.tcSalesOrders.SelectedIndex = Me.tcSalesOrders.TabCount - 1
                 frm.FormStart()
             Else
-                SelectTabPage(tcSalesOrders, "Customers")
+                For Each tp As TabPage In tcSalesOrders.TabPages
+                    If tp.Controls.Count > 0 AndAlso TypeOf tp.Controls(0) Is frmCusts Then
+                        tcSalesOrders.SelectedTab = tp
+                        Exit For
+                    End If
+                Next
             End If
         End If
     End Sub
