@@ -62,7 +62,7 @@ Partial Public Class frmSalesOrdsMaint
         Dim fUCLevel As ucSalesOrdLevels
 
         Dim SQL As String
-        Dim rsLevel As ADODB.Recordset
+        Dim rsLevel As ADODB.Recordset = Nothing
 
         Try
 
@@ -98,6 +98,8 @@ Partial Public Class frmSalesOrdsMaint
         Catch ex As Exception
             ' An error on one row stops the loop. Level controls already added stay on the page.
             cMsgBoxOK("Ok", "Error populating the order level controls.", "Error", False, False)
+        Finally
+            If rsLevel IsNot Nothing AndAlso rsLevel.State = ADODB.ObjectStateEnum.adStateOpen Then rsLevel.Close()
         End Try
 
         xscOrderLevels.Visible = True
@@ -475,6 +477,8 @@ Partial Public Class frmSalesOrdsMaint
         Dim myID As String = ""
 
         myCommand.Connection = myDad.myOleConnection
+
+        If mygv.FocusedRowHandle < 0 Then Exit Sub
 
         If cbLinkProd.Checked = True Then
             ' The focused row of whichever grid cbLinkProd selects is the one deleted.
