@@ -11,8 +11,8 @@ Partial Public Class frmSalesOrdsNew
 #End Region
 
     Private Sub GetDelInfo()
+        Dim myRS As New ADODB.Recordset
         Try
-            Dim myRS As New ADODB.Recordset
             Dim sSQL As String = ""
             Dim sDetails As String
             ' CLng fails on an empty or non-numeric order number, which then ends in the error
@@ -84,11 +84,13 @@ Partial Public Class frmSalesOrdsNew
                     txtDelDetails.Text = sDetails
                 End If
             End If
-            ' Closes whichever query was opened last. An exception skips this close.
+            ' Closes whichever query was opened last. After an exception the Finally closes it.
             myRS.Close()
         Catch ex As Exception
             ' Every failure, including a bad order number, shows this same message.
             s3GBCode.cMsgBoxOK("Ok", "There was an Error retrieving the Delivery Information.", "Error", False, False)
+        Finally
+            If myRS.State = ADODB.ObjectStateEnum.adStateOpen Then myRS.Close()
         End Try
     End Sub
 End Class
