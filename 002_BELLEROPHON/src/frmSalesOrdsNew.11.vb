@@ -18,10 +18,11 @@ Partial Public Class frmSalesOrdsNew
     ''' </summary>
     Private Sub GetOrderInfo()
 
+        Dim rstReader As ADODB.Recordset = Nothing
+
         Try
 
 
-            Dim rstReader As ADODB.Recordset
             rstReader = New ADODB.Recordset
 
             Dim strSQL As String
@@ -135,7 +136,7 @@ Partial Public Class frmSalesOrdsNew
                 Else
                     dtpDelDate.Text = ""
                 End If
-                txtCustRef.Text = s3GBCode.CheckString(s3GBCode.FixNull(rstReader.Fields("sCUSTREF").Value))
+                txtCustRef.Text = s3GBCode.FixNull(rstReader.Fields("sCUSTREF").Value)
 
                 'New Order form Section
                 '----------------------
@@ -364,6 +365,7 @@ Partial Public Class frmSalesOrdsNew
         Catch ex As Exception
             ' Any failure stops the load at that step. Controls filled before it keep their new
             ' values, and the exception text is not shown.
+            If rstReader IsNot Nothing AndAlso (rstReader.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rstReader.Close()
             s3GBCode.cMsgBoxOK("Ok", "There was an Error retrieving the Order Information.", "Error", False, False)
         End Try
 
