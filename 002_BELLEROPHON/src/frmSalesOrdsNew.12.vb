@@ -182,7 +182,7 @@ Partial Public Class frmSalesOrdsNew
                 For i = 0 To GridViewOrdItemsP.RowCount - 1
                     ' Error lines carry '0' for PO Nos, while real lines carry '' when they have
                     ' none.
-                    If GridViewOrdItemsP.GetRowCellValue(i, "PO Nos") = 0 Then
+                    If Convert.ToString(GridViewOrdItemsP.GetRowCellValue(i, "PO Nos")) = "0" Then
                         sPONum = GetPONums(GridViewOrdItemsP.GetRowCellValue(i, "ID"))
                         If sPONum <> "" Then
                             GridViewOrdItemsP.SetRowCellValue(i, "PO Nos", sPONum)
@@ -288,12 +288,12 @@ Partial Public Class frmSalesOrdsNew
             myDay.Fill(DtaTable)
             With DtaTable
                 gcRevItems.DataSource = DtaTable
-                ' These indexes are fixed and don't shift with the optional columns. The Try
+                ' PO Nos and ID are found by name, since they shift with the optional columns. The Try
                 ' swallows any index past the last column.
                 gvRevItems.Columns(0).Visible = False
-                gvRevItems.Columns(16).Visible = False
+                gvRevItems.Columns("PO Nos").Visible = False
                 Dim i As Integer = 0
-                For i = 17 To 34
+                For i = gvRevItems.Columns("ID").AbsoluteIndex To 34
                     Try
                         gvRevItems.Columns(i).Visible = False
                     Catch ex As Exception
@@ -302,7 +302,7 @@ Partial Public Class frmSalesOrdsNew
                 Next
             End With
         Catch ex As Exception
-
+            s3GBCode.cMsgBoxOK("Ok", "There was an Error retrieving the Revision Items.", "Error", False, False)
         End Try
     End Sub
 
@@ -326,6 +326,7 @@ Partial Public Class frmSalesOrdsNew
 
         ' Exploded lines are left out, the same as in the item grid.
         OrdR = GetData("s3ORDERDETAIL", "*", "sORDERID=" & iOrdNo & "AND ISNULL(sEXPLODED,'False')='False'")
+        Try
 
         ' With no lines, every total shows 0.00.
         If OrdR.RecordCount > 0 Then
@@ -366,9 +367,10 @@ Partial Public Class frmSalesOrdsNew
         ' the three boxes on screen. txtItemTot uses the unrounded values instead.
         txtItemGTot.Text = Format(CDbl(txtTotList.Text) - CDbl(txtTotDisc.Text) + CDbl(txtTotVAT.Text), "0.00")
 
-        ' This is reached only when nothing above threw, so an exception leaves the recordset
-        ' open.
-        OrdR.Close()
+        Finally
+            ' The recordset is closed whether or not anything above threw.
+            OrdR.Close()
+        End Try
     End Sub
 
     Private Sub GetRevisionListPriceTotals(ByVal myOrdNo As String, ByVal myVer As String)
@@ -386,6 +388,7 @@ Partial Public Class frmSalesOrdsNew
 
         ' Both numbers go through SqlNumber before they are put into the filter text.
         OrdR = GetData("agREVISIONSORDERDETAIL", "*", "sORDERID=" & SqlNumber(myOrdNo) & " AND sREVISIONNO=" & SqlNumber(myVer) & " AND ISNULL(sEXPLODED,'False')='False'")
+        Try
 
         If OrdR.RecordCount > 0 Then
             OrdR.MoveFirst()
@@ -416,7 +419,9 @@ Partial Public Class frmSalesOrdsNew
         txtRevItemTot.Text = Format(ListVal - DisVal, "0.00")
         txtRevItemGTot.Text = Format(CDbl(txtRevTotList.Text) - CDbl(txtRevTotDisc.Text) + CDbl(txtRevTotVAT.Text), "0.00")
 
-        OrdR.Close()
+        Finally
+            OrdR.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -440,7 +445,7 @@ Partial Public Class frmSalesOrdsNew
         Dim ItemType As Short = 0
         Dim myData As ADODB.Recordset = New ADODB.Recordset
         myData = GetData("s3STOCKTYPES RIGHT OUTER JOIN s3STOCKDESCRIPTION ON s3STOCKTYPES.SYSID = s3STOCKDESCRIPTION.sSTOCKTYPE", "*", "s3STOCKDESCRIPTION.sSTOCKID=" & myStockID.ToString)
-        If myData.RecordCount > 0 Then
+        If myData.RecordCount > 0 AndAlso Not IsDBNull(myData.Fields("sTYPECODE").Value) Then
             ItemType = CShort(myData.Fields("sTYPECODE").Value.ToString)
         End If
         myData.Close()
