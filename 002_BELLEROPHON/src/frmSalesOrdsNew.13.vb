@@ -19,6 +19,7 @@ Partial Public Class frmSalesOrdsNew
 #Region "Functions"
 
     Private Sub GetInvoiceTotals(Optional ByVal bRevVals As Boolean = False, Optional ByVal myVer As String = "")
+        Dim rs As ADODB.Recordset = Nothing
         Try
             Dim sTable As String = "agORDERPRICE"
             Dim sVerCheck As String = ""
@@ -49,7 +50,7 @@ Partial Public Class frmSalesOrdsNew
                 txtTotDiscBox = txtRevTotDisc
             End If
 
-            Dim rs As New ADODB.Recordset
+            rs = New ADODB.Recordset
             rs = GetData(sTable, "*", "ORDERNO=" & iOrdNo & sVerCheck)
 
             Dim dNetTot As Double = 0
@@ -143,6 +144,7 @@ Partial Public Class frmSalesOrdsNew
 
         Catch ex As Exception
 
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             cMsgBoxOK("Ok", "There was an Error Generating the Invoice Values.", "Error", False, False)
 
         End Try
@@ -150,8 +152,8 @@ Partial Public Class frmSalesOrdsNew
     End Sub
 
     Private Sub GetInvoicePrices(Optional ByVal bRevVals As Boolean = False, Optional ByVal myVer As String = "")
+        Dim rs As New ADODB.Recordset
         Try
-            Dim rs As New ADODB.Recordset
             Dim sSQL As String = ""
             Dim sTable As String = "agORDERPRICE"
             Dim sVerCheck As String = ""
@@ -212,6 +214,7 @@ Partial Public Class frmSalesOrdsNew
 
         Catch ex As Exception
 
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             cMsgBoxOK("Ok", "There was an Error retrieving the Order Pricing.", "Error", False, False)
 
         End Try
@@ -219,7 +222,7 @@ Partial Public Class frmSalesOrdsNew
     End Sub
 
     Private Sub CheckPricingRec()
-        If CheckRecordExists("agORDERPRICE", "sORDERNO=" & iOrdNo) = False Then
+        If CheckRecordExists("agORDERPRICE", "ORDERNO=" & iOrdNo) = False Then
 
             SaveNewOrderPrice(iOrdNo.ToString, "")
 
