@@ -101,7 +101,7 @@ Partial Public Class frmSalesOrdsNew
             txtItemDesc.Text = FixNull(adoCode.Fields("Desc").Value)
             lblSTOCKID.Text = adoCode.Fields("ID").Value
             If Trim(myRange) <> "" Then lblListPrice.Text = GetItemList(lblSTOCKID.Text, myRange)
-            lblITEMTYPEID.Text = FixNullInt(adoCode.Fields("Type Code").Value)
+            lblITEMTYPEID.Text = FixNull(adoCode.Fields("Type Code").Value)
             lblITEMLENGTH.Text = FixNull(adoCode.Fields("LENGTH").Value)
             btnAddItem.Enabled = True
 
@@ -121,6 +121,9 @@ Partial Public Class frmSalesOrdsNew
                 If FixNull(adoCode.Fields("sSOLDBY").Value) = "L" Then
                     lblWtopLen.Visible = True
                     txtWtopLen.Visible = True
+                    lblWtopDepth.Visible = False
+                    txtWtopDepth.Visible = False
+                    txtWtopDepth.Text = "0"
                     txtWtopLen.Focus()
                 End If
                 If FixNull(adoCode.Fields("sSOLDBY").Value) = "A" Then
@@ -183,6 +186,7 @@ Partial Public Class frmSalesOrdsNew
         Else
             If bShowMsg = True And sErrorText <> "" Then cMsgBoxOK("Ok", sErrorText, "Code Problem", False, False)
         End If
+        If adoCode.State = ObjectStateEnum.adStateOpen Then adoCode.Close()
         System.Windows.Forms.Cursor.Current = Cursors.Default
         Return sType
     End Function
