@@ -24,9 +24,9 @@ Partial Public Class frmSalesOrdsNew
         myOleCom.Connection = myDad.myOleConnection
 
         If myEXIT = False Then
+            Dim rs As New ADODB.Recordset
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim rs As New ADODB.Recordset
                 Dim mySQLLevel1 As String = ""              'LEVEL 1 CODE (K/B/A)
                 Dim myKBBType As String = ""                'KBB TYPE CODE OF THE FOUND ITEM
                 Dim mLevel1 As String = txtLevel1.Text      'Bedroom/Kitchen Etc
@@ -216,7 +216,7 @@ Partial Public Class frmSalesOrdsNew
                             txtItemCarcass.Text = rs.Fields("cNAME").Value
                             lblSTOCKID.Text = rs.Fields("STOCKID").Value
                             lblListPrice.Text = rs.Fields("LISTPRICE").Value + AddSwapItemPrice(lblSTOCKID.Text, cboxItemDecEnd.Text, cboxItemDecHand.Text, txtItemRange.Text)
-                            lblITEMTYPEID.Text = s3GBCode.FixNullInt(rs.Fields("sTYPECODE").Value)
+                            lblITEMTYPEID.Text = s3GBCode.FixNull(rs.Fields("sTYPECODE").Value)
                             lblITEMLENGTH.Text = s3GBCode.FixNull(rs.Fields("LENGTH").Value)
                             btnAddItem.Enabled = True
                             myCodeExists = "OK"
@@ -227,6 +227,9 @@ Partial Public Class frmSalesOrdsNew
                                 If s3GBCode.FixNull(rs.Fields("sSOLDBY").Value) = "L" Then
                                     lblWtopLen.Visible = True
                                     txtWtopLen.Visible = True
+                                    lblWtopDepth.Visible = False
+                                    txtWtopDepth.Visible = False
+                                    txtWtopDepth.Text = "0"
                                     txtWtopLen.Focus()
                                 End If
                                 If s3GBCode.FixNull(rs.Fields("sSOLDBY").Value) = "A" Then
@@ -324,6 +327,8 @@ Partial Public Class frmSalesOrdsNew
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "Error Checking Code Exists.", "Error", False, False)
+            Finally
+                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             End Try
 
         End If
