@@ -163,8 +163,8 @@ Partial Public Class frmSalesOrdsNew
                         ' Only S or D customers with a DISPLAY / NORMAL order get this email.
                         If lblCustType.Text = "S" Or lblCustType.Text = "D" Then
                             If txtLevel2.Text = "DISPLAY" And (txtLevel3.Text = "NORMAL") Then
+                                Dim rsTemp As New ADODB.Recordset
                                 Try
-                                    Dim rsTemp As New ADODB.Recordset
                                     Dim sEmail As String = ""
                                     Dim sSQL As String = ""
                                     Dim sBody As String = ""
@@ -188,6 +188,8 @@ Partial Public Class frmSalesOrdsNew
                                         Loop
                                     End If
                                 Catch ex As Exception
+                                Finally
+                                    If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
                                 End Try
                             End If
                         End If
@@ -197,7 +199,7 @@ Partial Public Class frmSalesOrdsNew
                             Try
                                 AutoCutOrder(iOrdNo.ToString)
                             Catch ex As Exception
-
+                                cMsgBoxOK("Ok", "Error auto cutting the follow-on order (SO" & iOrdNo & ").", "Error", False, False)
                             End Try
                         End If
 
