@@ -255,13 +255,13 @@ Partial Public Class frmSalesOrdsNew
         Dim lSTRUCTVAL As Integer
         Dim lCARCASSID As Long
         Dim lIDEF As Long
+        Dim rst As ADODB.Recordset = New ADODB.Recordset
+        Dim rst2 As ADODB.Recordset = New ADODB.Recordset
         Try
             UpdateData("s3ORDERS", "EXPLODED", "'True'", "SYSID=" & myOrdNo)
             lIDEF = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim ListBox1 As New ListBox
             Dim sSQL As String = ""
-            Dim rst As ADODB.Recordset = New ADODB.Recordset
-            Dim rst2 As ADODB.Recordset = New ADODB.Recordset
             Dim i As Short = 0
             Dim lCarc As Long = 0
             ' The conversion option comes from the first options row with an ID above 0. sOPT may
@@ -336,7 +336,7 @@ Partial Public Class frmSalesOrdsNew
                                     ' handing code is used only when that is blank. ITEM1 adds the
                                     ' handle and ITEM2 adds the drawer.
                                     sHandingCode = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & rst2.Fields("BOMHANDING").Value.ToString)
-                                    If sHandingCode = "" Then sHandingCode = CStr(rst.Fields("hCODE").Value)
+                                    If sHandingCode = "" AndAlso Not IsDBNull(rst.Fields("hCODE").Value) Then sHandingCode = CStr(rst.Fields("hCODE").Value)
                                     sWhat = WhichHandle(FixNull(sHandingCode))
                                     If sWhat = "ITEM1" Then
                                         lBOMQTY = rst2.Fields("BOMQTY").Value
@@ -414,6 +414,8 @@ Partial Public Class frmSalesOrdsNew
             rst.Close()
         Catch myEx
             ' Any error stops the remaining lines, and parts already added stay on the order.
+            If rst2.State = ObjectStateEnum.adStateOpen Then rst2.Close()
+            If rst.State = ObjectStateEnum.adStateOpen Then rst.Close()
             cMsgBoxOK("Ok", "There was an Error Exploding the Boughtin Items. Please contact support for further assistance.", "Error", False, False)
         End Try
         Cursor.Current = Cursors.Default
