@@ -20,7 +20,7 @@ Partial Public Class frmSalesOrdsNew
             myCommand.Connection = myDad.myOleConnection
             GetInvoiceTot = myCommand.ExecuteScalar()
         Catch ex As Exception
-
+            cMsgBoxOK("Ok", "There was an Error getting the Invoice Total of the Order.", "Error", False, False)
         End Try
     End Function
 
@@ -298,6 +298,7 @@ Partial Public Class frmSalesOrdsNew
                 myNoteForm.StartPosition = FormStartPosition.CenterScreen
                 myNoteForm.Text = "Internal Notes"
                 myNoteForm.ShowDialog()
+                myNoteForm.Dispose()
             Catch ex As Exception
 
             End Try
