@@ -201,7 +201,8 @@ Partial Public Class frmSalesOrdsNew
         ' An empty source master is allowed, but then no detail check applies.
         If mOrderError.bERROR = False Then
             If Trim(Me.txtSourceMaster.Text) = "" Then
-                'DO NOTHING AS AN ENTRY IS NOT NECESSARY
+                'AN ENTRY IS NOT NECESSARY
+                iSourceMasterID = 0
             Else
                 iSourceMasterID = GetID("SYSID", "s3MARKETLEADS", "SOURCENAME='" + s3GBCode.CheckString(Me.txtSourceMaster.Text) + "'")
                 If iSourceMasterID = 0 Then
@@ -214,8 +215,7 @@ Partial Public Class frmSalesOrdsNew
             Dim lParentData As Int64
             Dim bDetailEntry As Boolean = False
 
-            ' When the master box was left empty, the branch above does not reset iSourceMasterID,
-            ' so it holds whatever value was last assigned to it.
+            ' When the master box was left empty, the branch above resets iSourceMasterID to 0.
             If iSourceMasterID = 0 Then
                 'DO NOTHING AS DETAIL CANNOT BE POPULATED WITHOUT ENTRY IN MASTER LEVEL
             Else
@@ -242,7 +242,8 @@ Partial Public Class frmSalesOrdsNew
 
         If mOrderError.bERROR = False Then
             If Trim(Me.txtPaymentMethod.Text) = "" Then
-                'DO NOTHING AS AN ENTRY IS NOT NECESSARY
+                'AN ENTRY IS NOT NECESSARY
+                iPaymentMethodID = 0
             Else
                 iPaymentMethodID = GetID("SYSORDERPAYMENTMETHOD", "agORDERPAYMENTMETHOD", "sPAYMENT='" + s3GBCode.CheckString(Me.txtPaymentMethod.Text) + "'")
                 If iPaymentMethodID = 0 Then
