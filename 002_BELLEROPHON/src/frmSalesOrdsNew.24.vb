@@ -86,6 +86,9 @@ Partial Public Class frmSalesOrdsNew
                 ' the previous item set them.
                 If GetBool("bPIECES", "s3STOCKTYPES", "sTYPECODE='" & Replace(lblITEMTYPEID.Text, "'", "''") & "'", myDad) = True Then
                     If getItemSoldBy(lblSTOCKID.Text) = "L" Then
+                        lblWtopDepth.Visible = False
+                        txtWtopDepth.Visible = False
+                        txtWtopDepth.Text = "0"
                         lblWtopLen.Visible = True
                         txtWtopLen.Visible = True
                         txtWtopLen.Text = GridViewOrdItems.GetRowCellValue(GridViewOrdItems.FocusedRowHandle, "Length").ToString
@@ -150,6 +153,8 @@ Partial Public Class frmSalesOrdsNew
                 GetItemNotes = FixNull(RsP.Fields("sLINENOTES").Value)
             End If
         Catch ex As Exception
+        Finally
+            If RsP.State <> ObjectStateEnum.adStateClosed Then RsP.Close()
         End Try
     End Function
 
@@ -181,8 +186,8 @@ Partial Public Class frmSalesOrdsNew
         strSQL = "SELECT s3STOCKDESCRIPTION.sOURCODE AS CODE,s3STOCKTYPES.sTYPEDESC AS PRODTYPE,s3STOCKTYPES.sTYPECODE AS TYPE FROM s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID WHERE s3STOCKDESCRIPTION.sSTOCKID=" & myStockID
         RsP.Open(strSQL, myDad.myConnection, 1, -1)
         If RsP.RecordCount > 0 Then
-            ' The outer join gives DBNull for stock with no type, and CStr throws on DBNull.
-            GetProdType = CStr(RsP.Fields(myField).Value)
+            ' The outer join gives DBNull for stock with no type, and FixNull turns that into "".
+            GetProdType = FixNull(RsP.Fields(myField).Value)
         End If
         RsP.Close()
     End Function
