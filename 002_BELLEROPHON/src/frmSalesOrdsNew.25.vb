@@ -219,7 +219,7 @@ Partial Public Class frmSalesOrdsNew
                         myCalcID = IsProdTypeCalc(Me.lblITEMTYPEID.Text)
                         If myCalcID <> 0 Then
                             If bIgnoreDiscCheck = True Then
-                                myPreSEED = Format(myListPrice, "0.00")
+                                myPreSEED = Format(myListPrice, "0.00") * CDbl(txtQty.Text)
                             Else
                                 If myListPrice <> 0 Then
                                     myPreSEED = Format(myListPrice, "0.00") * CDbl(txtQty.Text)
@@ -231,7 +231,7 @@ Partial Public Class frmSalesOrdsNew
                             If bCalcPrices = True Then
                                 If IsFOC() = False Then
                                     bHaveNewLine = True
-                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & myPreSEED.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myCalcID.ToString)
+                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & myPreSEED.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myCalcID.ToString)
                                     Dim myRevID As Integer = 0
                                     myRevID = GetID("iREVISIONNO", "agREVISIONS", "iORDNO=" & iOrdNo & " AND bCURRENTVER='True'")
                                     If myRevID = 0 Then
@@ -295,7 +295,7 @@ Partial Public Class frmSalesOrdsNew
                         If ctlTxt.Tag = myInvID Then
                             ctlTxt.Text = CDbl(ctlTxt.Text) + myVal
                             If bUpdatePrice = True Then
-                                UpdateData("agORDERPRICE", "NetValue", ctlTxt.Text, "sysInvoiceValues=" & myInvID)
+                                UpdateData("agORDERPRICE", "NetValue", ctlTxt.Text, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myInvID)
                             End If
                             bI = True
                             Exit For
@@ -397,13 +397,13 @@ Partial Public Class frmSalesOrdsNew
         "," & myDecHand & _
         "," & myQTY & _
         "," & CDbl(txtWtopLen.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
-        "," & myList.ToString & _
+        "," & myList.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
         "," & Str(myDad.UserId) & _
         ",'" & Format(Now, "MM/dd/yyyy HH:mm") & _
         "'," & iOrdNo & _
-        "," & Format(myTotDiscount, "0.00").ToString & _
+        "," & myTotDiscount.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture) & _
         ",'" & mynotes & "','False'," & CDbl(txtWtopDepth.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & myCurrencyID.ToString
-        mySQLValues &= "," & myExRate.ToString & ",'" & bPromoItem.ToString & "','" & CheckString(Me.txtItem.Text) & "','" & bIgnoreListPrice.ToString & "'," & cnstVATVALUE.ToString
+        mySQLValues &= "," & myExRate.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & bPromoItem.ToString & "','" & CheckString(Me.txtItem.Text) & "','" & bIgnoreListPrice.ToString & "'," & cnstVATVALUE.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         ' INSERT THE RECORDS
         SaveData("s3ORDERDETAIL", mySQLFields, mySQLValues)
