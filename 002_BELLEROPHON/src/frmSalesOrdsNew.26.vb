@@ -195,7 +195,7 @@ Partial Public Class frmSalesOrdsNew
                                 If bCalcPrices = True Then
                                     If Not IsFOC() Then
                                         bCalc = True
-                                        Me.UpdateData("agORDERPRICE", "NetValue", "NetValue-" & myValue.ToString, "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
+                                        Me.UpdateData("agORDERPRICE", "NetValue", "NetValue-" & myValue.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
                                     End If
 
                                 End If
@@ -219,13 +219,14 @@ Partial Public Class frmSalesOrdsNew
                     ' holds the removed item's code for the change log.
                     sItem = Me.GridViewOrdItems.GetRowCellValue(Me.GridViewOrdItems.FocusedRowHandle, "Code")
                     Me.txtQty.Focus()
-                    If Me.GridViewOrdItems.RowCount < 1 Then Me.btnRemoveAll.Enabled = False
                     Me.UpdateUserModified()
                     Me.GetUserUpdateInfo()
                     If bRecChanges = True Then Me.RecChange("Removed an Item '" & sItem & "'.") : Me.IncOrdVer()
                     bItemsAmended = True
                     Me.GetOrderItems()
+                    If Me.GridViewOrdItems.RowCount < 1 Then Me.btnRemoveAll.Enabled = False
                 Catch ex As Exception
+                    If myRs IsNot Nothing AndAlso myRs.State = ObjectStateEnum.adStateOpen Then myRs.Close()
                     cMsgBoxOK("Ok", "There was an Error Removing the Item.", "Error")
                 End Try
             End If
@@ -283,7 +284,7 @@ Partial Public Class frmSalesOrdsNew
                     ' Types that split SO quantities must hold one unit per line, so a qty other
                     ' than 1 (including 0 or blank) is refused.
                     If GetBool("bSPLITSOQTYS", "s3STOCKTYPES", "sTYPECODE='" & Replace(Me.lblITEMTYPEID.Text, "'", "''") & "'", Me.myDad) = True Then
-                        If Val(Me.txtQty.Text) > 1 Or Val(Me.txtQty.Text) = 0 Then
+                        If Val(Me.txtQty.Text) <> 1 Then
                             s3GBCode.cMsgBoxOK("Ok", "The Qty for this item must remain as 1. If you want to Add more then use the 'Add Item' button.", "Item Error")
                             Me.txtQty.Focus()
                             bItemError = True
@@ -473,7 +474,7 @@ Partial Public Class frmSalesOrdsNew
                                         If bCalcPrices = True Then
                                             If Not IsFOC() Then
                                                 bCalc = True
-                                                Me.UpdateData("agORDERPRICE", "NetValue", "NetValue-" & iValueCalc.ToString, "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
+                                                Me.UpdateData("agORDERPRICE", "NetValue", "NetValue-" & iValueCalc.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
                                             End If
 
                                         End If
@@ -530,7 +531,7 @@ Partial Public Class frmSalesOrdsNew
                                         If bCalcPrices = True Then
                                             If Not IsFOC() Then
                                                 bCalc = True
-                                                Me.UpdateData("agORDERPRICE", "NetValue", "NetValue+" & iValueCalc.ToString, "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
+                                                Me.UpdateData("agORDERPRICE", "NetValue", "NetValue+" & iValueCalc.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & Me.iOrdNo & " AND sysInvoiceValues=" & checkCalc.ToString)
                                             End If
                                         End If
                                     End If
