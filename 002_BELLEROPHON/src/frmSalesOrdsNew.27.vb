@@ -83,20 +83,20 @@ Partial Public Class frmSalesOrdsNew
         UpdateData("s3ORDERDETAIL", "sQTY", NumericText(txtQty.Text), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sLENGTH", NumericText(txtWtopLen.Text), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sWIDTH", NumericText(txtWtopDepth.Text), "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sLIST", myList.ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sLIST", myList.ToString(CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
 
         UpdateData("s3ORDERDETAIL", "sUSERMOD", Str(myDad.UserId), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sUSERDATE", "'" & Format(Now(), "MM/dd/yyyy HH:mm") & "'", "SYSID=" & mySYSID)
 
-        UpdateData("s3ORDERDETAIL", "sTOTALDISC", Format(myDiscPrice, "0.00").ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sTOTALDISC", myDiscPrice.ToString("0.00", CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
 
         UpdateData("s3ORDERDETAIL", "sLINENOTES", "'" & myItemNotes & "'", "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "SYSCURRENCIES", iCustCurID.ToString, "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString(CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateData("s3ORDERDETAIL", "sITEMCODE", "'" & CheckString(txtItem.Text) & "'", "SYSID=" & mySYSID)
 
         UpdateData("s3ORDERDETAIL", "sIGNORELIST", "'" & bIgnoreListPrice.ToString & "'", "SYSID=" & mySYSID)
-        UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString, "SYSID=" & mySYSID)
+        UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString(CultureInfo.InvariantCulture), "SYSID=" & mySYSID)
         UpdateUserModified()
 
         iOrderRevNo = GetID("iREVISIONNO", "agREVISIONS", "iORDNO=" & iOrdNo.ToString & " AND bCURRENTVER='True'")
@@ -245,7 +245,7 @@ Partial Public Class frmSalesOrdsNew
                 e.Handled = True
             ElseIf Asc(e.KeyChar).ToString = 46 Then
                 Dim myDecCount As Integer = InStr(1, txtQty.Text, ".", CompareMethod.Binary)
-                If myDecCount > 1 Then
+                If myDecCount > 0 Then
                     e.Handled = True
                 End If
             End If
@@ -306,7 +306,7 @@ Partial Public Class frmSalesOrdsNew
             dataVal1 = BDCmd.ExecuteScalar()
             BDCmd.CommandText = strSQL2
             dataVal2 = BDCmd.ExecuteScalar()
-            If Val(Mid(dataVal1, InStr(dataVal1, "=", CompareMethod.Binary) + 1, InStr(dataVal1, "Days", CompareMethod.Binary) - (InStr(dataVal1, "=", CompareMethod.Binary) + 1))) > Val(Mid(dataVal2, InStr(dataVal2, "=", CompareMethod.Binary) + 1, InStr(dataVal2, "Days", CompareMethod.Binary) - (InStr(dataVal2, "=", CompareMethod.Binary) + 1))) Then
+            If (dataVal2 = "" AndAlso dataVal1 <> "") OrElse Val(Mid(dataVal1, InStr(dataVal1, "=", CompareMethod.Binary) + 1, InStr(dataVal1, "Days", CompareMethod.Binary) - (InStr(dataVal1, "=", CompareMethod.Binary) + 1))) > Val(Mid(dataVal2, InStr(dataVal2, "=", CompareMethod.Binary) + 1, InStr(dataVal2, "Days", CompareMethod.Binary) - (InStr(dataVal2, "=", CompareMethod.Binary) + 1))) Then
                 myFinDataVal = dataVal1
             Else
                 myFinDataVal = dataVal2
@@ -368,6 +368,7 @@ Partial Public Class frmSalesOrdsNew
                 bOrderLocked = True
                 LockOrder(bOrderLocked)
             End If
+            myExpWin.Dispose()
         End If
     End Sub
     Private Sub myExpDateBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -416,8 +417,8 @@ Partial Public Class frmSalesOrdsNew
         OrdDateCommand.Parameters.AddWithValue("@OrdNo", iOrdNo)
         OrdDateCommand.Connection = myDad.myOleConnection
         myOrdExpDate = OrdDateCommand.ExecuteScalar()
-        myOrdExpDate = Format(myOrdExpDate, "dd/MM/yyyy")
-        If myOrdExpDate < Format(Now(), "dd/MM/yyyy") Then
+        myOrdExpDate = myOrdExpDate.Date
+        If myOrdExpDate < Now().Date Then
             bErrorCond = True
             myErrMsg = "You cannot Call Off any items from this order as its Expiry date (" & myOrdExpDate & ") has lapsed."
             myErrType = "Expired"
