@@ -171,6 +171,7 @@ Partial Public Class frmSalesOrdsNew
             DirectCast(XSDChOItems, System.Windows.Forms.Control).Controls.Add(callOffConvert)
 
             DirectCast(XSDChOItems, System.Windows.Forms.Form).ShowDialog()
+            XSDChOItems.Dispose()
         Else
             cMsgBoxOK("Ok", "No Items to Call Off.", "No Items", False, False)
         End If
