@@ -387,8 +387,11 @@ Partial Public Class frmSalesOrdsNew
     Private Sub myCollSetItemsDate_ButtonPress(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
 
         ' The Tag holds the row's current date, so the lookup only offers dates on or after it.
-        Dim dTop As Date = sender.tag
-        Dim sDatesSQL As String = GetDelDates(False, "", " AND s3DISPSCHEDULEDROUTES.dDATE >= '" & dTop & "' ")
+        Dim dTop As Date = Nothing
+        If sender.tag IsNot Nothing Then
+            dTop = Date.ParseExact(sender.tag.ToString, "MM/dd/yyyy", System.Globalization.CultureInfo.CurrentCulture)
+        End If
+        Dim sDatesSQL As String = GetDelDates(False, "", " AND s3DISPSCHEDULEDROUTES.dDATE >= '" & Format(dTop, "MM/dd/yyyy") & "' ")
 
         Select Case sDatesSQL
 
@@ -540,7 +543,7 @@ Partial Public Class frmSalesOrdsNew
         itypeID = GetNewSeed(myDad)
 
 
-        sSQL = "INSERT INTO s3ORDERTYPE SELECT " & iinfoid.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & iNewOrdNo.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & iOrdNo
+        sSQL = "INSERT INTO s3ORDERTYPE SELECT " & itypeID.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & iNewOrdNo.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & iOrdNo
 
         myOLECmd.CommandText = (sSQL)
         myOLECmd.ExecuteScalar()
