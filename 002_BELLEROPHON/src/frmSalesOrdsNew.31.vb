@@ -19,10 +19,10 @@ Partial Public Class frmSalesOrdsNew
         CodeTextChanged = False
 
         If bExit = False Then
+            Dim myRSet As New ADODB.Recordset
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim mySQL As String
-                Dim myRSet As New ADODB.Recordset
                 Dim myWhere As String
 
                 ' CLng turns each id into plain digits before it is built into the SQL, so "0042"
@@ -138,6 +138,9 @@ Partial Public Class frmSalesOrdsNew
                 ' Any failure lands here, including a non-numeric id. This message shows even when
                 ' bShowMsg is False.
                 s3GBCode.cMsgBoxOK("Ok", "Error Checking Code Exists.", "Error", False, False)
+                If myRSet.State = ADODB.ObjectStateEnum.adStateOpen Then myRSet.Close()
+                Cursor.Current = Cursors.Default
+                CheckRangeCarc = myItemCode & " : Error Checking Code Exists"
             End Try
         End If
     End Function
@@ -186,11 +189,11 @@ Partial Public Class frmSalesOrdsNew
                         PopComboBox(cboxStaffDept, "SELECT DEPARTMENT FROM s3STAFFDEPARTMENTS ORDER BY DEPARTMENT ASC", "DEPARTMENT", False)
                         PopComboBox(cboxSupplier, "SELECT sCOMPANYNAME FROM s3SUPPLIERS ORDER BY sCOMPANYNAME ASC", "sCOMPANYNAME", False)
                         '------------------------------------------------------------
-                        deServFrom.DateTime = Now
-                        deServTo.DateTime = Now
+                        deServFrom.DateTime = Now.AddHours(1)
+                        deServTo.DateTime = Now.AddHours(2)
                         ' The default slot runs from the next whole hour to the hour after. At
-                        ' 14:35 that gives 15:00 to 16:00. After 23:00 the hours wrap to 00 and
-                        ' 01, but both dates stay on today.
+                        ' 14:35 that gives 15:00 to 16:00. When the hours wrap past midnight, the
+                        ' dates move on to the next day with them.
                         cboxFromHr.Text = Format(Now.AddHours(1), "HH")
                         cboxFromMin.Text = "00"
                         cboxToHr.Text = Format(Now.AddHours(2), "HH")
@@ -373,22 +376,25 @@ Partial Public Class frmSalesOrdsNew
         mySQL = mySQL & "WHERE SYSPROMOCODES=" & myPromoID
         '---------------------------------------------------------
         myRSet.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
-        If myRSet.RecordCount > 0 Then
-            myRSet.MoveFirst()
-            Do While Not myRSet.EOF And Not HasError
-                '---Insert the Item into the Estimate
-                txtItem.Text = myRSet.Fields("sOURCODE").Value
+        Try
+            If myRSet.RecordCount > 0 Then
+                myRSet.MoveFirst()
+                Do While Not myRSet.EOF And Not HasError
+                    '---Insert the Item into the Estimate
+                    Try
+                        txtItem.Text = myRSet.Fields("sOURCODE").Value
 
-                Try
-                    AddAnItem(True, myValue, myValueType)
-                Catch ex As Exception
-                    HasError = True
-                End Try
-                myRSet.MoveNext()
-            Loop
-        End If
+                        AddAnItem(True, myValue, myValueType)
+                    Catch ex As Exception
+                        HasError = True
+                    End Try
+                    myRSet.MoveNext()
+                Loop
+            End If
 
-        myRSet.Close()
+        Finally
+            myRSet.Close()
+        End Try
 
         Return HasError
     End Function
