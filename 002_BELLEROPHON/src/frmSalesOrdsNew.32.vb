@@ -27,13 +27,14 @@ Partial Public Class frmSalesOrdsNew
         If adoPromos.RecordCount > 0 Then
             adoPromos.MoveFirst()
             myVal = CDbl(adoPromos.Fields("sVALUE").Value)
-            mySuppID = CLng(adoPromos.Fields("iSUPPID").Value)
+            If Not IsDBNull(adoPromos.Fields("iSUPPID").Value) Then mySuppID = CLng(adoPromos.Fields("iSUPPID").Value)
             iPromoValType = CShort(adoPromos.Fields("sVALUETYPE").Value)
             Do While adoPromos.EOF = False
-                sProdTyps = sProdTyps + adoPromos.Fields("sTYPECODE").Value + ","
+                If Not IsDBNull(adoPromos.Fields("sTYPECODE").Value) Then sProdTyps = sProdTyps + adoPromos.Fields("sTYPECODE").Value + ","
                 adoPromos.MoveNext()
             Loop
         End If
+        If sProdTyps = "" Then adoPromos.Close() : Exit Sub
         sProdTyps = Mid(sProdTyps, 1, Len(sProdTyps) - 1)
         adoPromos.Close()
 
@@ -56,6 +57,7 @@ Partial Public Class frmSalesOrdsNew
             adoPromos.MoveFirst()
             Do While adoPromos.EOF = False
                 If iPromoValType = 0 Then
+                    dCurrListPrice = myVal
                     UpdateData("s3ORDERDETAIL", "sTOTALDISC", "sTOTALDISC" + myStrSym + myVal.ToString, "SYSID=" + adoPromos.Fields("SYSID").Value.ToString)
                 End If
                 If iPromoValType = 1 Then
@@ -73,9 +75,9 @@ Partial Public Class frmSalesOrdsNew
                             If IsFOC() = False Then
                                 bAddCalc = True
                                 If myStrSym = "+" Then
-                                    UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dCurrListPrice.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iCalcID.ToString)
+                                    UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dCurrListPrice.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iCalcID.ToString)
                                 Else
-                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & dCurrListPrice.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iCalcID.ToString)
+                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & dCurrListPrice.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iCalcID.ToString)
                                 End If
                             End If
                         End If
@@ -192,7 +194,7 @@ Partial Public Class frmSalesOrdsNew
             xSQL = xSQL & "ORDER BY FORENAME, SURNAME"
             PopComboBox(cboxStaffMember, xSQL, "STAFFNAME", False)
         Catch ex As Exception
-
+            cMsgBoxOK("Ok", "There was an Error in loading the staff members for the selected department.", "Error", False, False)
         End Try
     End Sub
 
