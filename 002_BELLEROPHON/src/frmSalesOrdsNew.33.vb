@@ -63,7 +63,7 @@ Partial Public Class frmSalesOrdsNew
                 ' Today with the time part dropped, to compare by day only.
                 dCurrDate = Format(Now, "dd/MM/yyyy")
                 'disable the from date time controls if the order is in the past or if it is for the past parts of the time (hr/min)
-                If Format(deServFrom.DateTime, "dd/MM/yyyy") <= dCurrDate Then
+                If Format(deServFrom.DateTime, "dd/MM/yyyy") < dCurrDate Then
                     deServFrom.Enabled = False
                     cboxFromHr.Enabled = False
                     cboxFromMin.Enabled = False
@@ -78,10 +78,13 @@ Partial Public Class frmSalesOrdsNew
                 End If
 
             End If
-            rsSchedule.Close()
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Retrieving the Details.", "Error", False, False)
+        Finally
+            If rsSchedule IsNot Nothing AndAlso rsSchedule.State <> ObjectStateEnum.adStateClosed Then
+                rsSchedule.Close()
+            End If
         End Try
 
     End Sub
@@ -157,14 +160,15 @@ Partial Public Class frmSalesOrdsNew
         ' The code goes in as a parameter, not as SQL text. Its size is the pattern length.
         cmdServCode.Parameters.Append(cmdServCode.CreateParameter("@CODE", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Len(sCodePattern), sCodePattern))
 
+        Try
         rsServCode.Open(cmdServCode, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified, -1)
         If rsServCode.RecordCount > 0 Then
             If rsServCode.RecordCount = 1 Then
                 txtServiceItem.Text = rsServCode.Fields("Code").Value
                 txtServiceItemDesc.Text = rsServCode.Fields("Desc").Value
-                txtServiceItemPrice.Text = rsServCode.Fields("Item List").Value
-                lblSERVICESTOCKID.Text = rsServCode.Fields("ID").Value
-                lblSERVICERANGEID.Text = rsServCode.Fields("RANGEID").Value       'CHANGED to RANGEID
+                txtServiceItemPrice.Text = Convert.ToString(rsServCode.Fields("Item List").Value)
+                lblSERVICESTOCKID.Text = Convert.ToString(rsServCode.Fields("ID").Value)
+                lblSERVICERANGEID.Text = If(IsDBNull(rsServCode.Fields("RANGEID").Value), "0", Convert.ToString(rsServCode.Fields("RANGEID").Value))       'CHANGED to RANGEID
                 lblSERVICEITEMTYPEID.Text = rsServCode.Fields("Type Code").Value
             Else
                 'save the current splitter position
@@ -187,7 +191,11 @@ Partial Public Class frmSalesOrdsNew
                 pServiceItemSearch.Visible = True
             End If
         End If
-        rsServCode.Close()
+        Finally
+            If rsServCode.State <> ObjectStateEnum.adStateClosed Then
+                rsServCode.Close()
+            End If
+        End Try
 
     End Sub
 
@@ -250,9 +258,9 @@ Partial Public Class frmSalesOrdsNew
         If GridViewOrdServSearch.FocusedRowHandle >= 0 Then
             txtServiceItem.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "Code")
             txtServiceItemDesc.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "Desc")
-            txtServiceItemPrice.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "Item List")
-            lblSERVICESTOCKID.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "ID")
-            lblSERVICERANGEID.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "RANGEID")           'CHANGED to RANGEID
+            txtServiceItemPrice.Text = Convert.ToString(GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "Item List"))
+            lblSERVICESTOCKID.Text = Convert.ToString(GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "ID"))
+            lblSERVICERANGEID.Text = If(IsDBNull(GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "RANGEID")), "0", Convert.ToString(GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "RANGEID")))           'CHANGED to RANGEID
             lblSERVICEITEMTYPEID.Text = GridViewOrdServSearch.GetRowCellValue(GridViewOrdServSearch.FocusedRowHandle, "Type Code")
             SplitContainerControl2.SplitterPosition = mySplitPos
             pServiceItemSearch.Visible = False
@@ -311,9 +319,9 @@ Partial Public Class frmSalesOrdsNew
                         'CHECK ITEM FOR FOC
                         If IsFOC() = False Then
                             bItemRemoved = True
-                            ' This update runs before the insert below and is not undone if the
+                            ' This update runs before the insert below and is undone if the
                             ' insert fails.
-                            UpdateData("agORDERPRICE", "NetValue", "NetValue+" & dNetAmount.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myValueID.ToString)
+                            UpdateData("agORDERPRICE", "NetValue", "NetValue+" & dNetAmount.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myValueID.ToString)
                         End If
                     End If
                 End If
@@ -359,11 +367,15 @@ Partial Public Class frmSalesOrdsNew
             myCommand.Parameters.AddWithValue("@MODDATE", Format(Now, "MM/dd/yyyy"))
             myCommand.Parameters.AddWithValue("@DISCPRICE", myDiscount)
             Try
-                ' An insert failure only shows a message. Revisioning and the grid refresh below
-                ' still run.
+                ' An insert failure shows a message, takes the amount back off the net value and
+                ' skips revisioning and the grid refresh below.
                 myCommand.ExecuteScalar()
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "Error Adding the Item.", "Error", False, False)
+                If bItemRemoved = True Then
+                    UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dNetAmount.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myValueID.ToString)
+                End If
+                Exit Sub
             End Try
 
             'DO REVISIONING
@@ -488,14 +500,14 @@ Partial Public Class frmSalesOrdsNew
                     dItemDisc = CType(GridViewOrdServices.GetRowCellValue(GridViewOrdServices.FocusedRowHandle, "Item Disc"), Double)
                     myPriceID = IsProdTypeCalc(sType)
                     If myPriceID <> 0 Then
-                        ' Net removed = (list − discount) × qty, e.g. (50 − 5) × 2 = 90, taken off
-                        ' the order's price line.
-                        dNetAmount = (dOrigPrice * dItemQty) - (dItemDisc * dItemQty)
+                        ' Net removed = discounted price × qty, e.g. 45 × 2 = 90, or list × qty
+                        ' without a discount, as the add put on the order's price line.
+                        If dItemDisc <> 0 Then dNetAmount = Format(dItemDisc, "0.00") * dItemQty Else dNetAmount = dOrigPrice * dItemQty
                         If bCalcPrices = True Then
                             'CHECK ITEM FOR FOC
                             If IsFOC() = False Then
                                 bItemRemoved = True
-                                UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dNetAmount.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myPriceID.ToString)
+                                UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dNetAmount.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myPriceID.ToString)
                             End If
                         End If
                     End If
@@ -526,12 +538,12 @@ Partial Public Class frmSalesOrdsNew
                     dItemDisc = CType(GridViewOrdServices.GetRowCellValue(GridViewOrdServices.FocusedRowHandle, "Item Disc"), Double)
                     myPriceID = IsProdTypeCalc(sType)
                     If myPriceID <> 0 Then
-                        dNetAmount = (dOrigPrice * dItemQty) - (dItemDisc * dItemQty)
+                        If dItemDisc <> 0 Then dNetAmount = Format(dItemDisc, "0.00") * dItemQty Else dNetAmount = dOrigPrice * dItemQty
                         If bCalcPrices = True Then
                             'CHECK ITEM FOR FOC
                             If IsFOC() = False Then
                                 bItemRemoved = True
-                                UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dNetAmount.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myPriceID.ToString)
+                                UpdateData("agORDERPRICE", "NetValue", "NetValue-" & dNetAmount.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myPriceID.ToString)
                             End If
                         End If
                     End If
