@@ -70,6 +70,7 @@ Partial Public Class frmSalesOrdsNew
         CalcPeriodNo = 0
         tmpRS.Open("SELECT * FROM s3ACCOUNTPERIODS", myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
+        Try
         If tmpRS.RecordCount > 0 Then
             ' Get the period number based on today's date
             tmpRS.MoveFirst()
@@ -90,7 +91,9 @@ Partial Public Class frmSalesOrdsNew
                 tmpRS.MoveNext()
             End While
         End If
-        tmpRS.Close()
+        Finally
+            tmpRS.Close()
+        End Try
 
     End Function
 
@@ -110,6 +113,9 @@ Partial Public Class frmSalesOrdsNew
         mynewseed = s3GBCode.GetNewSeed(myDad)
         ' The PO number is 0 when GetNewPOSeed has failed.
         myNewMainID = GetNewPOSeed(myDad)
+        If myNewMainID = 0 Then
+            Return -1
+        End If
         ' Get the current period number
         myPeriodNo = 0
 
@@ -248,6 +254,10 @@ Partial Public Class frmSalesOrdsNew
             ' Insert VAT Rate
             mySQL = mySQL & s3GBCode.cnstVATVALUE.ToString & ")"
 
+            myCom.CommandText = mySQL
+            myCom.Connection = myDad.myOleConnection
+            myCom.ExecuteScalar()
+
             myPOValue = myPOValue + myValueExVAT
             myPOVAT = myPOVAT + myVAT
             myPOTotal = myPOTotal + myTotal
@@ -259,10 +269,6 @@ Partial Public Class frmSalesOrdsNew
             UpdateData("agORDERSERVICESCHED", "bPOCREATED", "'True'", "SYSORDERSERVICESCHED=" + myRS.Fields("SYSORDERSERVICESCHED").Value.ToString)
             ' Links the schedule row to this PO so it is flagged as having a PO created.
             UpdateData("agORDERSERVICESCHED", "iPONO", myPONo.ToString, "SYSORDERSERVICESCHED=" + myRS.Fields("SYSORDERSERVICESCHED").Value.ToString)
-
-            myCom.CommandText = mySQL
-            myCom.Connection = myDad.myOleConnection
-            myCom.ExecuteScalar()
 
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Adding P.O Item.", "Error", False, False)
@@ -351,6 +357,7 @@ Partial Public Class frmSalesOrdsNew
             MyCom.ExecuteScalar()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error Updating the Item.", "Error", False, False)
+            Exit Sub
         End Try
 
         If True = bCalcPrices Then
@@ -378,7 +385,7 @@ Partial Public Class frmSalesOrdsNew
 
                         ' NetValue is changed relative to its stored value, so each step must run
                         ' exactly once per save.
-                        UpdateData("agORDERPRICE", "NetValue", "NetValue-" & mycurrdisc.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myoldProdType.ToString)
+                        UpdateData("agORDERPRICE", "NetValue", "NetValue-" & mycurrdisc.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & myoldProdType.ToString)
 
                     End If
                 End If
@@ -408,7 +415,7 @@ Partial Public Class frmSalesOrdsNew
                 If True = bCalcPrices Then
                     If Not IsFOC() Then
                         bRecalced = True
-                        UpdateData("agORDERPRICE", "NetValue", "NetValue+" & mycurrdisc.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & mynewProdType.ToString)
+                        UpdateData("agORDERPRICE", "NetValue", "NetValue+" & mycurrdisc.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & mynewProdType.ToString)
                     End If
                 End If
             End If
