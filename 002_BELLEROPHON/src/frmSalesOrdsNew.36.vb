@@ -94,6 +94,7 @@ Partial Public Class frmSalesOrdsNew
                     If recEmail.RecordCount > 0 Then
                         sEmailAddress = FixNull(recEmail.Fields("EMAIL").Value)
                     End If
+                    recEmail.Close()
                     ' rgAckOpts indexes as used here: 0 = the logged-in user, 1 = the sales
                     ' outlet, 2 = the end user.
                     If chkboxAckEmail.Checked = True And rgAckOpts.SelectedIndex = 1 Then
@@ -195,7 +196,7 @@ Partial Public Class frmSalesOrdsNew
                                     RptOrdack.ExportToDisk(ExportFormatType.PortableDocFormat, cnstFILEPATH + "ORDACK" + iOrdNo + ".pdf")
                                     bManualKill = True
                                     ' Any failure in exporting, attaching or sending falls to the
-                                    ' Catch, which shows the "Busy" message whatever the cause.
+                                    ' Catch, which shows the error's own message.
                                     ' RecChange is then not logged.
                                     Dim attTest As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(cnstFILEPATH + "ORDACK" + iOrdNo + ".pdf")
                                     SendEmail(cnstOrdersEmail, sEmailAddress, "Order Acknowledgement for SO" & iOrdNo, "Please do not reply to this email." & ControlChars.CrLf & _
@@ -204,7 +205,7 @@ Partial Public Class frmSalesOrdsNew
                                 cMsgBoxOK("Ok", "Email sent to " & sEmailAddress, "Done", False, False)
                                 RecChange("Emailed the Order Acknowledgement to Customer.")
                             Catch ex As Exception
-                                cMsgBoxOK("Ok", "Cannot Send at this time as a Previous Acknowledgement is being sent. Please wait a few moments and try again.", "Busy", False, False)
+                                cMsgBoxOK("Ok", "Cannot Send the Acknowledgement: " & ex.Message, "Email Error", False, False)
                             End Try
                         Else
                             cMsgBoxOK("Ok", "Cannot find an Email Address for the Customer. Unable to Send Acknowledgement as an Email.", "Email Problem", False, False)
@@ -238,7 +239,7 @@ Partial Public Class frmSalesOrdsNew
                                 cMsgBoxOK("Ok", "Email sent to " & sEmailMeAddress, "Done", False, False)
                                 RecChange("Emailed the Order Acknowledgement to themselves.")
                             Catch ex As Exception
-                                cMsgBoxOK("Ok", "Cannot Send at this time as a Previous Acknowledgement is being sent. Please wait a few moments and try again.", "Busy", False, False)
+                                cMsgBoxOK("Ok", "Cannot Send the Acknowledgement: " & ex.Message, "Email Error", False, False)
                             End Try
                         Else
                             cMsgBoxOK("Ok", "Cannot find an Email Address for you. Unable to Send Acknowledgement as an Email.", "Email Me Problem", False, False)
@@ -258,7 +259,7 @@ Partial Public Class frmSalesOrdsNew
                                 cMsgBoxOK("Ok", "Email sent to " & sEmailAddress, "Done", False, False)
                                 RecChange("Emailed the Order Acknowledgement to the End User.")
                             Catch ex As Exception
-                                cMsgBoxOK("Ok", "Cannot Send at this time as a Previous Acknowledgement is being sent. Please wait a few moments and try again.", "Busy", False, False)
+                                cMsgBoxOK("Ok", "Cannot Send the Acknowledgement: " & ex.Message, "Email Error", False, False)
                             End Try
                         Else
                             cMsgBoxOK("Ok", "Cannot find an Email Address for the End User Customer. Unable to Send Acknowledgement as an Email.", "Email Problem", False, False)
@@ -269,8 +270,8 @@ Partial Public Class frmSalesOrdsNew
                         'need to test if the printer has been assigned if we want a Collection note
                         If chkCollection.Checked = True Then
                             frmView2.crRPT.PrintReport()
-                            RecChange("Printed the Order Acknowledgement.")
                         End If
+                        RecChange("Printed the Order Acknowledgement.")
 
                         ' When the order has a current revision, the PDF is written here if no
                         ' email path wrote it, so the storage step below has a file to read.
@@ -286,6 +287,7 @@ Partial Public Class frmSalesOrdsNew
                     ' options were chosen, and reads the PDF from cnstFILEPATH.
                     Dim iODChangeVersion As Integer = GetID("iREVISIONNO", "agREVISIONS", "iORDNO=" & iOrdNo & " AND bCURRENTVER='True'")
                     If iODChangeVersion <> 0 Then
+                        If Not System.IO.File.Exists(cnstFILEPATH + "ORDACK" + iOrdNo + ".pdf") Then RptOrdack.ExportToDisk(ExportFormatType.PortableDocFormat, cnstFILEPATH + "ORDACK" + iOrdNo + ".pdf")
                         Dim sFields As String = "SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, "
                         sFields += "refNum, linkID, bCurrentVer"
                         Dim sValues As String
@@ -306,8 +308,16 @@ Partial Public Class frmSalesOrdsNew
                         ' row. The new document is left as the only current one for this order.
                         UpdateData("agDOCUMENTSTORE", "bCURRENTVER", "'False'", "LINKID=" & iOrdNo & " AND SYSDOCUMENTSTOREID<>" & lNewID.ToString)
                     End If
+                    frmView.Dispose()
+                    frmView2.Dispose()
                 Else
                     cMsgBoxOK("Ok", "No Report Exists for Customer Type '" & sCustType & "'", "Customer Type Problem", False, False)
+                End If
+                RptOrdack.Close()
+                RptOrdack.Dispose()
+                If RptColNotes IsNot Nothing Then
+                    RptColNotes.Close()
+                    RptColNotes.Dispose()
                 End If
 
             Catch ex As Exception
