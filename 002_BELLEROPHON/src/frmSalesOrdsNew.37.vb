@@ -126,11 +126,10 @@ Partial Public Class frmSalesOrdsNew
                     End If
 
                     ' The handle code is the text before the first space. For "H123 CHROME", lPos
-                    ' is 5 and the code is "H123". A non-empty value with no space makes Left
-                    ' throw.
+                    ' is 5 and the code is "H123". A non-empty value with no space is used whole.
                     lPos = InStr(pl.TRIM, " ", CompareMethod.Text)
                     sDefHandle = UCase(pl.TRIM)
-                    If sDefHandle <> "" Then
+                    If sDefHandle <> "" And lPos > 0 Then
                         sDefHandle = Trim(Strings.Left(UCase(pl.TRIM), lPos - 1))
                     End If
                     ' This lookup runs even for an empty code, but the result is only used when
@@ -167,6 +166,17 @@ Partial Public Class frmSalesOrdsNew
                             ' Reset per item so a worktop length never carries over to the next
                             ' item.
                             sLengthCode = ""
+
+                            'get the planit handing code to the proper code
+                            If pl.ITEMS(y).HANDING <> "" Then
+                                ' Only LEFT and RIGHT are mapped (case-insensitively); an
+                                ' empty or any other handing becomes "U".
+                                sItemHanding = "U"
+                                If pl.ITEMS(y).HANDING.ToUpper = "LEFT" Then sItemHanding = "L"
+                                If pl.ITEMS(y).HANDING.ToUpper = "RIGHT" Then sItemHanding = "R"
+                            Else
+                                sItemHanding = "U"
+                            End If
                             'check the planit item to get its genitic stockid - disregard handles
                             lStockID = CheckPlanitItem(pl.ITEMS(y).CODE, sDefRange, sDefCarcass, y)
                             If lStockID <> 0 Then
@@ -204,16 +214,6 @@ Partial Public Class frmSalesOrdsNew
                                 Else
                                     sItemHandle = ""
                                     lItemHandleID = 0
-                                End If
-
-                                'get the planit handing code to the proper code
-                                If pl.ITEMS(y).HANDING <> "" Then
-                                    ' Only LEFT and RIGHT are mapped (case-insensitively); an
-                                    ' empty handing becomes "U".
-                                    If pl.ITEMS(y).HANDING.ToUpper = "LEFT" Then sItemHanding = "L"
-                                    If pl.ITEMS(y).HANDING.ToUpper = "RIGHT" Then sItemHanding = "R"
-                                Else
-                                    sItemHanding = "U"
                                 End If
                                 ' Each entry control is filled before the code check and AddItem
                                 ' run, one item at a time.
@@ -299,6 +299,8 @@ Partial Public Class frmSalesOrdsNew
             End If
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            btnImport.Enabled = True
             cMsgBoxOK("Ok", "Error with Import. Import Aborted.", "Error", False, False)
         End Try
 
@@ -444,7 +446,7 @@ Partial Public Class frmSalesOrdsNew
         If GridViewLinkOrdItems.FocusedRowHandle >= 0 Then
 
             ' An empty LinkCode means the row has no link to undo.
-            If GridViewLinkOrdItems.GetRowCellValue(GridViewLinkOrdItems.FocusedRowHandle, "LinkCode") <> "" Then
+            If Convert.ToString(GridViewLinkOrdItems.GetRowCellValue(GridViewLinkOrdItems.FocusedRowHandle, "LinkCode")) <> "" Then
 
                 If cMsgBox("Yes", "No", "Undo this Link?", "Please Confirm", False, False) = 1 Then
 
