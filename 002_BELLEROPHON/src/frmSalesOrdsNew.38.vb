@@ -36,6 +36,7 @@ Partial Public Class frmSalesOrdsNew
                 tbRangeCopy.Focus()
                 tbRangeCopy.SelectAll()
             Else
+                nID = GetID("SYSID", "s3RANGES", "rRANGENAME='" & s3GBCode.CheckString(tbRangeCopy.Text) & "'")
                 tbCopyRange.Text = nID
             End If
         End If
@@ -232,9 +233,9 @@ Partial Public Class frmSalesOrdsNew
                 SQLString = SQLString & NewOrder & ","
                 SQLString = SQLString & rsX("sysInvoiceValues").Value.ToString & ","
                 SQLString = SQLString & rsX("NetValue").Value.ToString & ","
-                SQLString = SQLString & rsX("VAT").Value.ToString & ",'"
+                SQLString = SQLString & IIf(IsDBNull(rsX("VAT").Value), "null", rsX("VAT").Value.ToString) & ",'"
                 SQLString = SQLString & rsX("bOverrideVAT").Value.ToString & "',"
-                SQLString = SQLString & rsX("fOverrideVAL").Value.ToString & ","
+                SQLString = SQLString & IIf(IsDBNull(rsX("fOverrideVAL").Value), "null", rsX("fOverrideVAL").Value.ToString) & ","
                 SQLString = SQLString & "?,"
                 SQLString = SQLString & myDad.UserId.ToString & ",'"
                 SQLString = SQLString & Format(Now(), "MM/dd/yyyy HH:mm") & "')"
@@ -256,7 +257,7 @@ Partial Public Class frmSalesOrdsNew
         cmdInsert.Parameters.Clear()
 
         Dim TypeSeed As Long = s3GBCode.GetNewSeed(myDad)
-        SQLString = "INSERT INTO s3ORDERTYPE SELECT " & NewSeed.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & NewOrder.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & MyOrder
+        SQLString = "INSERT INTO s3ORDERTYPE SELECT " & TypeSeed.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & NewOrder.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & MyOrder
         cmdInsert.CommandText = SQLString
         Try
             cmdInsert.ExecuteScalar()
