@@ -88,11 +88,12 @@ Partial Public Class frmSalesOrdsNew
 
     Private Sub bbiPrintFOrd1_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPrintFOrd1.ItemClick
         If dgViewOrders.FocusedRowHandle >= 0 Then
+            Dim rptOrders As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+            Dim myFRV As frmCRView = Nothing
             Try
                 Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                 'Try to print the document.
-                Dim rptOrders As CrystalDecisions.CrystalReports.Engine.ReportDocument
-                Dim myFRV As New frmCRView
+                myFRV = New frmCRView
                 rptOrders = s3GBCode.GetReport("FACTORYORDER", myDad)
                 myFRV.UseWaitCursor = True
                 myFRV.crRPT.ReportSource = rptOrders
@@ -107,6 +108,12 @@ Partial Public Class frmSalesOrdsNew
             Catch ex As Exception
                 Cursor.Current = System.Windows.Forms.Cursors.Default
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Printing the Factory Order.", "Error", False, False)
+            Finally
+                If myFRV IsNot Nothing Then myFRV.Dispose()
+                If rptOrders IsNot Nothing Then
+                    rptOrders.Close()
+                    rptOrders.Dispose()
+                End If
             End Try
         End If
     End Sub
@@ -291,6 +298,7 @@ Partial Public Class frmSalesOrdsNew
                 'Populate the LookupValue into the text box.
                 myResult = s3GBCode.ShowLookupGrid(myDad, mySql, myTextBox, "Range", "ID", True)
             Catch ex As Exception
+                s3GBCode.cMsgBoxOK("Ok", "There was an Error Loading the Range Alias Lookup.", "Error", False, False)
             Finally
             End Try
         Else
