@@ -185,7 +185,7 @@ Partial Public Class frmSalesOrdsNew
                 ' versions become not current, then only the highest REVISION for the chosen
                 ' version is marked current.
                 UpdateData("agDOCUMENTSTORE", "bCURRENTVER", "'False'", "LINKID=" & iOrdNo & " AND iSOVer<>" & gvOrderVers.GetRowCellValue(gvOrderVers.FocusedRowHandle, "Version").ToString)
-                iNewVer = s3GBCode.GetMaxVal("REVISION", "agDOCUMENTSTORE", "iSOVer='" & gvOrderVers.GetRowCellValue(gvOrderVers.FocusedRowHandle, "Version").ToString & "'", myDad)
+                iNewVer = s3GBCode.GetMaxVal("REVISION", "agDOCUMENTSTORE", "LINKID=" & iOrdNo & " AND iSOVer='" & gvOrderVers.GetRowCellValue(gvOrderVers.FocusedRowHandle, "Version").ToString & "'", myDad)
                 UpdateData("agDOCUMENTSTORE", "bCURRENTVER", "'True'", "LINKID=" & iOrdNo & " AND iSOVer=" & gvOrderVers.GetRowCellValue(gvOrderVers.FocusedRowHandle, "Version").ToString & " AND REVISION=" & iNewVer.ToString)
             Else
                 s3GBCode.cMsgBoxOK("Ok", "You cannot set this version as current as the order status no longer allows it.", "Information", False, False)
@@ -434,7 +434,7 @@ Partial Public Class frmSalesOrdsNew
         Else
             s3GBCode.cMsgBoxOK("OK", "You haven't entered a PO number to search for or haven't entered a valid PO number.", "No PO Number Entered", True, True)
         End If
-        System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub txtFindPO_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFindPO.EditValueChanged
