@@ -255,17 +255,17 @@ Partial Public Class frmSalesOrdsNew
                     bTF = True
                 End If
             Else
-                iQ = CInt(GetID("SYSRANGECUSTTYPES", "agRANGECUSTTYPES", "iCUSTTYPE=" & iCustTypeID.ToString)) ' Changed to accomodate the fact we can test for a cattype using -1 which catches Existing or Prospective.
+                iQ = CInt(GetID("SYSRANGECUSTTYPES", "agRANGECUSTTYPES", "iCUSTTYPE=" & ORDTYPE.ToString)) ' Changed to accomodate the fact we can test for a cattype using -1 which catches Existing or Prospective.
                 If iQ <> 0 Then
                     bOR = True
                     If RANGECATID = 0 Then
                         bTF = True
-                        sOR2 &= " AND (iCUSTTYPE = " & iCustTypeID & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
-                        sOR &= " AND (iCUSTTYPE = " & iCustTypeID & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
+                        sOR2 &= " AND (iCUSTTYPE = " & ORDTYPE & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
+                        sOR &= " AND (iCUSTTYPE = " & ORDTYPE & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
                     Else
                         bTF = True
-                        sOR2 &= " AND (iCUSTTYPE = " & iCustTypeID & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
-                        sOR &= " AND (iCUSTTYPE = " & iCustTypeID & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
+                        sOR2 &= " AND (iCUSTTYPE = " & ORDTYPE & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
+                        sOR &= " AND (iCUSTTYPE = " & ORDTYPE & " AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
                     End If
                 End If
             End If
@@ -312,11 +312,11 @@ Partial Public Class frmSalesOrdsNew
                 If defrangeid = 0 Then
                     defrangeid = GetID("IRANGEID", "agRANGECUSTTYPES", "iCUSTID=" & CUSTID)
                     If defrangeid = 0 Then
-                        defrangeid = GetID("IRANGEID", "agRANGECUSTTYPES", "iCUSTTYPE=" & iCustTypeID.ToString & " AND BNOTINC = 'TRUE' AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL))")
+                        defrangeid = GetID("IRANGEID", "agRANGECUSTTYPES", "iCUSTTYPE=" & ORDTYPE.ToString & " AND BNOTINC = 'TRUE' AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL))")
                         ' alter bsql and get all ranges back except the ones set for not inc for customer and custtype, so that un assigned ranges can be assigned that are new
                         ConditionSQL2 = "SELECT SYSID FROM S3RANGES WHERE rAVAILABLE='True' AND RCATTYPE = " & NOTREQ & " AND SYSID NOT IN("
                         ConditionSQL2 &= "SELECT IRANGEID FROM agRANGECUSTTYPES WHERE ("
-                        ConditionSQL2 &= "(iCUSTTYPE=" & iCustTypeID.ToString & " AND BNOTINC = 'TRUE')) AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
+                        ConditionSQL2 &= "(iCUSTTYPE=" & ORDTYPE.ToString & " AND BNOTINC = 'TRUE')) AND ((DEXPDATE >= GETDATE() AND DPUBDATE <= GETDATE()) OR (DEXPDATE IS NULL AND DPUBDATE IS NULL)))"
                     End If
                 Else
                     ' alter bsql and get all ranges back except the ones set for not inc for customer and custtype, so that un assigned ranges can be assigned that are new
@@ -554,7 +554,7 @@ Partial Public Class frmSalesOrdsNew
         For Each pts As Point() In _signature.Lines
             ' draw the curve line
             If Not pts Is Nothing Then
-                If pts.Length > 0 Then
+                If pts.Length > 1 Then
                     g.DrawCurve(Pens.Firebrick, pts, 0.5F)
                 End If
             End If
