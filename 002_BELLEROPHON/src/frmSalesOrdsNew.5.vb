@@ -142,14 +142,14 @@ Partial Public Class frmSalesOrdsNew
                 myOrderFieldTypes.MoveNext()
             Loop
             ' Drops the last three characters, "OR", of the trailing " OR " and keeps the space
-            ' before it. For example "...'X' OR " becomes "...'X' ", and that space is what
-            ' separates the filter from "AND sPUBLISH" appended below.
+            ' before it. For example "...'X' OR " becomes "...'X' ", and the filter is then
+            ' bracketed before "AND sPUBLISH" is appended below.
             qFilter = Mid(qFilter, 1, Len(qFilter) - 3)
         End If
         myOrderFieldTypes.Close()
         ' When no product-linked types exist, the handle boxes are left as they are, not cleared.
         If qFilter <> "" Then
-            mySQL = "SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID WHERE " & qFilter & "AND sPUBLISH='True' ORDER BY sOURCODE ASC"
+            mySQL = "SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID WHERE (" & qFilter & ") AND sPUBLISH='True' ORDER BY sOURCODE ASC"
             PopComboBox(txtDefHandle, mySQL, "sOURCODE", False)
             PopComboBox(txtItemHandle, mySQL, "sOURCODE", False)
         End If
@@ -164,13 +164,13 @@ Partial Public Class frmSalesOrdsNew
                 qFilter = qFilter + "s3STOCKTYPES.sTYPECODE = '" + GetText("s3STOCKTYPES", "sTYPECODE", "SYSID=" & myOrderFieldTypes.Fields("iPRODTYPEID").Value.ToString) + "' AND s3STOCKDESCRIPTION.sOURCODE " + myOrderFieldTypes.Fields("sOPERATOR").Value + " '" + myOrderFieldTypes.Fields("sSQLFILTER").Value + "' OR "
                 myOrderFieldTypes.MoveNext()
             Loop
-            ' Same trim as for INFO2. The kept trailing space is needed because the SELECT below
-            ' joins "AND" straight onto qFilter.
+            ' Same trim as for INFO2. The SELECT below brackets qFilter before
+            ' joining "AND" onto it.
             qFilter = Mid(qFilter, 1, Len(qFilter) - 3)
         End If
         myOrderFieldTypes.Close()
         If qFilter <> "" Then
-            mySQL = "SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID WHERE " & qFilter & "AND sPUBLISH='True' ORDER BY sOURCODE ASC"
+            mySQL = "SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID WHERE (" & qFilter & ") AND sPUBLISH='True' ORDER BY sOURCODE ASC"
             PopComboBox(txtDefDrawerHandle, mySQL, "sOURCODE", False)
             PopComboBox(txtItemDrawerHandle, mySQL, "sOURCODE", False)
         End If
@@ -259,6 +259,7 @@ Partial Public Class frmSalesOrdsNew
         If myRecs.RecordCount > 0 Then
             myReturn = FixNull(myRecs.Fields(myField).Value.ToString)
         End If
+        myRecs.Close()
         GetText = myReturn
     End Function
 
@@ -272,6 +273,7 @@ Partial Public Class frmSalesOrdsNew
         If myRecs.RecordCount > 0 Then
             myReturn = FixNull(myRecs.Fields(myField).Value.ToString)
         End If
+        myRecs.Close()
         GetDbl = myReturn
     End Function
 
