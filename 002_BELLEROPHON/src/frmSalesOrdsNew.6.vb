@@ -209,9 +209,9 @@ Partial Public Class frmSalesOrdsNew
                     myTempFlds = myTempFlds & "s3ORDERSTATUS ON s3ORDERS.ORDSTATUS = s3ORDERSTATUS.SYSID LEFT OUTER JOIN "
                     myTempFlds = myTempFlds & "s3ORDERTYPE AS s3ORDERTYPE_1 LEFT OUTER JOIN "
                     myTempFlds = myTempFlds & "s3ORDERTYPELEVEL1 ON s3ORDERTYPE_1.sLEVEL1 = s3ORDERTYPELEVEL1.SYSID ON s3ORDERS.SYSID = s3ORDERTYPE_1.sORDID LEFT OUTER JOIN "
-                    myTempFlds = myTempFlds & "s3SALESOUTLETS RIGHT OUTER JOIN "
+                    myTempFlds = myTempFlds & "s3SALESOUTLETS ON s3ORDERS.SALESOUTLET = s3SALESOUTLETS.SYSID LEFT OUTER JOIN "
                     myTempFlds = myTempFlds & "s3CUSTOMER AS CUSTOMER LEFT OUTER JOIN "
-                    myTempFlds = myTempFlds & "s3CUSTOMERTYPES ON CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID ON s3SALESOUTLETS.SYSID = CUSTOMER.RETAILOUTLET ON "
+                    myTempFlds = myTempFlds & "s3CUSTOMERTYPES ON CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID ON "
                     myTempFlds = myTempFlds & "s3ORDERS.CUSTID = CUSTOMER.SYSID ON s3ORDERINFO.sORDERID = s3ORDERS.SYSID "
                     myTempFlds = myTempFlds & "WHERE (s3STOCKTYPES.sTYPECODE = '" & myRS.Fields("sTYPECODE").Value.ToString & "') AND " & myGrSummaryWhere
                     myTempFlds = myTempFlds + " ),0) AS [" + myRS.Fields("sTYPEDESC").Value + "],"
@@ -232,8 +232,10 @@ Partial Public Class frmSalesOrdsNew
             Dim myCol2 As DataColumn
 
             myOleDT = New DataTable("InvTots")
-            myOleDS = New OleDbDataAdapter(myGridFlds, myDad.myOleConnection)
-            myOleDS.Fill(myOleDT)
+            If myGridFlds <> "" Then
+                myOleDS = New OleDbDataAdapter(myGridFlds, myDad.myOleConnection)
+                myOleDS.Fill(myOleDT)
+            End If
 
             strSQL = "SELECT * FROM agINVOICEVALUES"
             myRS.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -248,7 +250,8 @@ Partial Public Class frmSalesOrdsNew
                         myInvTots = myInvTots + nTot
                         myCol2.DefaultValue = nTot
                     Catch ex As Exception
-                        myCol2.DefaultValue = 0
+                        myCol2.DefaultValue = DBNull.Value
+                        cMsgBoxOK("Ok", "Unable to calculate the " & myRS.Fields("sName").Value & " summary value, so the total is incomplete.", "Error", False, False)
                     End Try
 
                     myOleDT.Columns.Add(myCol2)
@@ -264,6 +267,7 @@ Partial Public Class frmSalesOrdsNew
             End If
             myRS.Close()
 
+            If myGridFlds = "" Then myOleDT.Rows.Add(myOleDT.NewRow())
             Me.GridSOSummary.DataSource = myOleDT
 
 
@@ -368,10 +372,10 @@ Partial Public Class frmSalesOrdsNew
         "s3ORDERSTATUS ON s3ORDERS.ORDSTATUS = s3ORDERSTATUS.SYSID LEFT OUTER JOIN " & _
         "s3ORDERTYPE AS s3ORDERTYPE_1 LEFT OUTER JOIN " & _
         "s3ORDERTYPELEVEL1 ON s3ORDERTYPE_1.sLEVEL1 = s3ORDERTYPELEVEL1.SYSID ON s3ORDERS.SYSID = s3ORDERTYPE_1.sORDID LEFT OUTER JOIN " & _
-        "s3SALESOUTLETS RIGHT OUTER JOIN " & _
+        "s3SALESOUTLETS ON s3ORDERS.SALESOUTLET = s3SALESOUTLETS.SYSID LEFT OUTER JOIN " & _
         "s3CUSTOMER AS CUSTOMER LEFT OUTER JOIN " & _
         "s3CUSTOMERTYPES ON CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID ON " & _
-        "s3SALESOUTLETS.SYSID = CUSTOMER.RETAILOUTLET ON s3ORDERS.CUSTID = CUSTOMER.SYSID LEFT OUTER JOIN " & _
+        "s3ORDERS.CUSTID = CUSTOMER.SYSID LEFT OUTER JOIN " & _
         "agORDERPRICE RIGHT OUTER JOIN " & _
         "s3COLOURS RIGHT OUTER JOIN " & _
         "s3ORDERINFO ON s3COLOURS.SYSID = s3ORDERINFO.sDEFCARC ON agORDERPRICE.OrderNo = s3ORDERINFO.sORDERID ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID " & _
