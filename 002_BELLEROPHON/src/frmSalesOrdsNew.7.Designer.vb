@@ -586,11 +586,11 @@ Partial Public Class frmSalesOrdsNew
         '
         'rgAckOpts
         '
-        Me.rgAckOpts.EditValue = False
+        Me.rgAckOpts.EditValue = 0
         Me.rgAckOpts.Enabled = False
         Me.rgAckOpts.Location = New System.Drawing.Point(51, 0)
         Me.rgAckOpts.Name = "rgAckOpts"
-        Me.rgAckOpts.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(False, "Email Me"), New DevExpress.XtraEditors.Controls.RadioGroupItem(False, "Email Customer/Sales Outlet"), New DevExpress.XtraEditors.Controls.RadioGroupItem(False, "Email End User Customer")})
+        Me.rgAckOpts.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(0, "Email Me"), New DevExpress.XtraEditors.Controls.RadioGroupItem(1, "Email Customer/Sales Outlet"), New DevExpress.XtraEditors.Controls.RadioGroupItem(2, "Email End User Customer")})
         Me.rgAckOpts.Size = New System.Drawing.Size(168, 65)
         Me.rgAckOpts.TabIndex = 126
         '
