@@ -61,7 +61,7 @@ Partial Public Class frmSalesOrdsNew
         Dim SearchStr As String
 
 
-        SearchStr = s3GBCode.CheckString(txtSearchText.Text)
+        SearchStr = txtSearchText.Text
 
         Dim WhereString As String = ""
         Dim OrderByString As String = ""
@@ -349,7 +349,10 @@ Partial Public Class frmSalesOrdsNew
         CustRS.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
         ' If the table is empty, no price rows are written and no error is raised.
-        If CustRS.RecordCount <= 0 Then Exit Sub
+        If CustRS.RecordCount <= 0 Then
+            CustRS.Close()
+            Exit Sub
+        End If
 
         CustRS.MoveFirst()
 
@@ -395,6 +398,8 @@ Partial Public Class frmSalesOrdsNew
 
             CustRS.MoveNext()
         Loop
+
+        CustRS.Close()
 
     End Sub
 
