@@ -55,8 +55,8 @@ Partial Public Class frmSalesOrdsNew
 
                 lblCUSTID.Text = myCustomerSet.Fields("CUSTSYSID").Value
                 lblCUSTADDID.Text = myCustomerSet.Fields("CUSTADDID").Value
-                lblOutletDisc.Text = myCustomerSet.Fields("DISCOUNT").Value
-                lblOUTLETID.Text = myCustomerSet.Fields("OUTLETID").Value
+                lblOutletDisc.Text = FixNullDbl(myCustomerSet.Fields("DISCOUNT").Value)
+                lblOUTLETID.Text = FixNullInt(myCustomerSet.Fields("OUTLETID").Value)
                 txtCustName.Text = myCustomerSet.Fields("CUSTNAME").Value
                 txtOutlet.Text = FixNull(myCustomerSet.Fields("OUTLET").Value)
                 txtSalesPerson.Text = FixNull(myCustomerSet.Fields("MANAGER").Value)
@@ -82,6 +82,7 @@ Partial Public Class frmSalesOrdsNew
                 myAddress = myAddress & FixNull(myCustomerSet.Fields("EMAIL").Value)
 
                 txtCustDetails.Text = myAddress
+                myCustomerSet.Close()
 
                 ' In new mode the customer, address and outlet ids are written straight to the
                 ' order row. In edit mode nothing is written here and only bCustChg is set.
@@ -170,6 +171,7 @@ Partial Public Class frmSalesOrdsNew
                 myLinesSet.MoveNext()
             Loop
         End If
+        myLinesSet.Close()
     End Sub
     ''' <summary>
     ''' Fills the added and last-modified boxes. If the order row is not found, the boxes keep their
@@ -259,13 +261,13 @@ Partial Public Class frmSalesOrdsNew
 
             ' bCalcPrices and bUseOutletDisc come from the type of the customer's sales outlet,
             ' not the customer's own type.
-            If myTypeSet.Fields("bSOAUTOCALC").Value = True Then
+            If Not IsDBNull(myTypeSet.Fields("bSOAUTOCALC").Value) AndAlso myTypeSet.Fields("bSOAUTOCALC").Value = True Then
                 bCalcPrices = True
             Else
                 bCalcPrices = False
             End If
 
-            If myTypeSet.Fields("bUSEOUTLETDISC").Value = True Then
+            If Not IsDBNull(myTypeSet.Fields("bUSEOUTLETDISC").Value) AndAlso myTypeSet.Fields("bUSEOUTLETDISC").Value = True Then
                 bUseOutletDisc = True
                 ' OUTLETCUSTID is the customer record whose CUSTOMERNO matches the outlet's
                 ' CUSTOMERNO. iOutletID stays 0 when the outlet discount is not used.
@@ -280,6 +282,7 @@ Partial Public Class frmSalesOrdsNew
             bCalcPrices = True
         End If
 
+        myTypeSet.Close()
         GetCustomerType = myType
     End Function
 
