@@ -14,7 +14,7 @@ Partial Public Class frmSalesOrdsNew
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub btnUseDelDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUseDelDetails.Click
-        Dim myRS As ADODB.Recordset
+        Dim myRS As ADODB.Recordset = Nothing
         Dim mySQL As String
         Dim sDetails As String = ""
 
@@ -76,6 +76,8 @@ Partial Public Class frmSalesOrdsNew
 
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error with Delivery Record.", "Error", False, False)
+        Finally
+            If myRS IsNot Nothing AndAlso myRS.State = ObjectStateEnum.adStateOpen Then myRS.Close()
         End Try
         ' Runs on success, failure and refused status alike, so the search panel always closes.
         pDelFill.Visible = False
