@@ -186,7 +186,7 @@ Partial Public Class frmSalesOrdsNew
                 UpdateData("s3ORDERDETAIL", "sLIST", ListTotal.ToString, "SYSID=" & OrdID)
                 UpdateData("s3ORDERDETAIL", "sTOTALDISC", NetVal.ToString, "SYSID=" & OrdID)
                 UpdateData("s3ORDERDETAIL", "SYSCURRENCIES", CurrID.ToString, "SYSID=" & OrdID)
-                UpdateData("s3ORDERDETAIL", "sEXCHRATE", ConvRate.ToString, "SYSID=" & OrdID)
+                UpdateData("s3ORDERDETAIL", "sEXCHRATE", ConvRate.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & OrdID)
                 If iOrdStatus <> cnstLIVEORDER And iOrdStatus <> cnstCOMPORDER And iOrdStatus <> cnstDELIVERED Then
                     UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString, "SYSID=" & OrdID)
                 End If
@@ -205,7 +205,7 @@ Partial Public Class frmSalesOrdsNew
                             If bCalcPrices Then
                                 If Not IsFOC() Then
                                     bFoundProdTypes = True
-                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & iTempTotal.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iProdType.ToString)
+                                    UpdateData("agORDERPRICE", "NetValue", "NetValue+" & iTempTotal.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iProdType.ToString)
                                 End If
                             End If
                         End If
@@ -238,6 +238,7 @@ Partial Public Class frmSalesOrdsNew
         strTemp = strTemp & "s3ORDERDETAIL ON s3STOCKDESCRIPTION.sSTOCKID = s3ORDERDETAIL.sITEM "
         strTemp = strTemp & "WHERE s3ORDERDETAIL.sIGNORELIST='True' AND s3ORDERDETAIL.sORDERID=" & Val(iOrdNo).ToString
         rsLocal.Open(strTemp, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+        Try
         If rsLocal.RecordCount > 0 Then
             rsLocal.MoveFirst()
             Do While Not rsLocal.EOF
@@ -282,7 +283,7 @@ Partial Public Class frmSalesOrdsNew
                                 If bCalcPrices Then
                                     If Not IsFOC() Then
                                         bFoundProdTypes2 = True
-                                        UpdateData("agORDERPRICE", "NetValue", "NetValue+" & itemLP.ToString, "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iProdType2.ToString)
+                                        UpdateData("agORDERPRICE", "NetValue", "NetValue+" & itemLP.ToString(System.Globalization.CultureInfo.InvariantCulture), "OrderNo=" & iOrdNo & " AND sysInvoiceValues=" & iProdType2.ToString)
                                     End If
                                 End If
                             End If
@@ -292,7 +293,9 @@ Partial Public Class frmSalesOrdsNew
                 rsLocal.MoveNext()
             Loop
         End If
-        rsLocal.Close()
+        Finally
+            rsLocal.Close()
+        End Try
     End Sub
 
     Private Function RoundList(ByVal dList As Double, ByVal iRndOpt As Short) As Double
