@@ -111,55 +111,74 @@ Partial Public Class frmSalesOutlets
         ' cursor would report -1 and the check below would never load the row.
         rs.Open(mySQL, myDad.myConnection, 1, -1)
 
-        If rs.RecordCount > 0 Then
-            Me.txtOutletNo.Text = CStr(rs.Fields("CUSTOMERNO").Value)
-            ' The values as loaded are kept apart from the text boxes, which the user may edit
-            ' afterwards.
-            myOldOutletNo = CStr(rs.Fields("CUSTOMERNO").Value)
-            Me.txtAccNo.Text = CStr(rs.Fields("ACCOUNTNO").Value)
-            myOldAccNo = CStr(rs.Fields("ACCOUNTNO").Value)
-            Me.txtOutletName.Text = CStr(rs.Fields("NAME").Value)
-            myOldOutletName = CStr(rs.Fields("NAME").Value)
-            Me.txtCredLimit.Text = CStr(s3GBCode.FixNullDbl(rs.Fields("CREDITLIMIT").Value))
-            ' The outlet row holds SYSIDs for status, type and division. Each combo shows the text
-            ' from the matching row of its lookup table.
-            Me.cboxStatus.Text = s3GBCode.GetText("STATUS", "s3CUSTOMERSTATUS", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("STATUS").Value).ToString, myDad)
-            Me.cboxType.Text = s3GBCode.GetText("DESCRIPTION", "s3CUSTOMERTYPES", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("TYPE").Value).ToString, myDad)
-            Me.cboxDivision.Text = s3GBCode.GetText("DIVISION", "s3STAFFDIVISIONS", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("DIVISION").Value).ToString, myDad)
-            Me.seDisc.Text = CStr(rs.Fields("DISCOUNT").Value)
-            Me.seDispDisc.Text = CStr(rs.Fields("DISPDISC").Value)
-            Me.seMarkUp.Text = CStr(rs.Fields("MARKUP").Value)
-        End If
-
-        rs.Close()
+        Try
+            If rs.RecordCount > 0 Then
+                Me.txtOutletNo.Text = CStr(rs.Fields("CUSTOMERNO").Value)
+                ' The values as loaded are kept apart from the text boxes, which the user may edit
+                ' afterwards.
+                myOldOutletNo = CStr(rs.Fields("CUSTOMERNO").Value)
+                Me.txtAccNo.Text = CStr(rs.Fields("ACCOUNTNO").Value)
+                myOldAccNo = CStr(rs.Fields("ACCOUNTNO").Value)
+                Me.txtOutletName.Text = CStr(rs.Fields("NAME").Value)
+                myOldOutletName = CStr(rs.Fields("NAME").Value)
+                Me.txtCredLimit.Text = CStr(s3GBCode.FixNullDbl(rs.Fields("CREDITLIMIT").Value))
+                ' The outlet row holds SYSIDs for status, type and division. Each combo shows the text
+                ' from the matching row of its lookup table.
+                Me.cboxStatus.Text = s3GBCode.GetText("STATUS", "s3CUSTOMERSTATUS", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("STATUS").Value).ToString, myDad)
+                Me.cboxType.Text = s3GBCode.GetText("DESCRIPTION", "s3CUSTOMERTYPES", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("TYPE").Value).ToString, myDad)
+                Me.cboxDivision.Text = s3GBCode.GetText("DIVISION", "s3STAFFDIVISIONS", "SYSID=" & s3GBCode.FixNullInt(rs.Fields("DIVISION").Value).ToString, myDad)
+                Me.seDisc.Text = CStr(rs.Fields("DISCOUNT").Value)
+                Me.seDispDisc.Text = CStr(rs.Fields("DISPDISC").Value)
+                Me.seMarkUp.Text = CStr(rs.Fields("MARKUP").Value)
+            End If
+        Finally
+            rs.Close()
+        End Try
     End Sub
 
     Private Sub GetOutletAdd(ByVal myOutletID As String)
         Dim rs As New ADODB.Recordset
         Dim mySQL As String = ""
         ' Addresses are keyed on the outlet's SYSID. Only the first matching address is shown. If
-        ' there is none, the address fields are left as they were.
+        ' there is none, the address fields are cleared.
         mySQL = "SELECT TOP 1 * FROM s3SALESOUTLETSADDRESSES WHERE CUSTOMERID=" & CLng(myOutletID).ToString
         rs.Open(mySQL, myDad.myConnection, 1, -1)
 
-        If rs.RecordCount > 0 Then
-            Me.txtAdd1.Text = CStr(rs.Fields("ADDRESS1").Value)
-            Me.txtAdd2.Text = CStr(rs.Fields("ADDRESS2").Value)
-            Me.txtAdd3.Text = CStr(rs.Fields("ADDRESS3").Value)
-            Me.txtAdd4.Text = CStr(rs.Fields("ADDRESS4").Value)
-            Me.txtAdd5.Text = CStr(rs.Fields("ADDRESS5").Value)
-            Me.bePostCode.Text = CStr(rs.Fields("POSTCODE").Value)
-            Me.txtTelNo.Text = CStr(rs.Fields("TELNO").Value)
-            Me.txtFaxNo.Text = CStr(rs.Fields("FAX").Value)
-            Me.txtMobNo.Text = CStr(rs.Fields("MOBILE").Value)
-            Me.txtEmail.Text = CStr(rs.Fields("EMAIL").Value)
-            Me.txtWeb.Text = CStr(rs.Fields("WEBSITE").Value)
-            Me.cboxTitle.Text = CStr(rs.Fields("CONTACTTITLE").Value)
-            Me.txtForename.Text = CStr(rs.Fields("CONTACTFORENAME").Value)
-            Me.txtSurname.Text = CStr(rs.Fields("CONTACTSURNAME").Value)
-        End If
-
-        rs.Close()
+        Try
+            If rs.RecordCount > 0 Then
+                Me.txtAdd1.Text = Convert.ToString(rs.Fields("ADDRESS1").Value)
+                Me.txtAdd2.Text = Convert.ToString(rs.Fields("ADDRESS2").Value)
+                Me.txtAdd3.Text = Convert.ToString(rs.Fields("ADDRESS3").Value)
+                Me.txtAdd4.Text = Convert.ToString(rs.Fields("ADDRESS4").Value)
+                Me.txtAdd5.Text = Convert.ToString(rs.Fields("ADDRESS5").Value)
+                Me.bePostCode.Text = Convert.ToString(rs.Fields("POSTCODE").Value)
+                Me.txtTelNo.Text = Convert.ToString(rs.Fields("TELNO").Value)
+                Me.txtFaxNo.Text = Convert.ToString(rs.Fields("FAX").Value)
+                Me.txtMobNo.Text = Convert.ToString(rs.Fields("MOBILE").Value)
+                Me.txtEmail.Text = Convert.ToString(rs.Fields("EMAIL").Value)
+                Me.txtWeb.Text = Convert.ToString(rs.Fields("WEBSITE").Value)
+                Me.cboxTitle.Text = Convert.ToString(rs.Fields("CONTACTTITLE").Value)
+                Me.txtForename.Text = Convert.ToString(rs.Fields("CONTACTFORENAME").Value)
+                Me.txtSurname.Text = Convert.ToString(rs.Fields("CONTACTSURNAME").Value)
+            Else
+                Me.txtAdd1.Text = ""
+                Me.txtAdd2.Text = ""
+                Me.txtAdd3.Text = ""
+                Me.txtAdd4.Text = ""
+                Me.txtAdd5.Text = ""
+                Me.bePostCode.Text = ""
+                Me.txtTelNo.Text = ""
+                Me.txtFaxNo.Text = ""
+                Me.txtMobNo.Text = ""
+                Me.txtEmail.Text = ""
+                Me.txtWeb.Text = ""
+                Me.cboxTitle.Text = ""
+                Me.txtForename.Text = ""
+                Me.txtSurname.Text = ""
+            End If
+        Finally
+            rs.Close()
+        End Try
     End Sub
 
     ''' <summary>
