@@ -27,11 +27,12 @@ Partial Public Class frmSalesOutlets
                 mySQL = "SELECT TOP 1 * FROM s3UKPOST WHERE PCD=" & "'" & CheckString(bePostCode.Text) & "'"
                 myFull.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 If myFull.RecordCount > 0 Then
-                    txtAdd2.Text = myFull.Fields("STR").Value
-                    txtAdd3.Text = myFull.Fields("DLO").Value
-                    txtAdd4.Text = myFull.Fields("TWN").Value
-                    txtAdd5.Text = myFull.Fields("CTT").Value
+                    txtAdd2.Text = myFull.Fields("STR").Value & ""
+                    txtAdd3.Text = myFull.Fields("DLO").Value & ""
+                    txtAdd4.Text = myFull.Fields("TWN").Value & ""
+                    txtAdd5.Text = myFull.Fields("CTT").Value & ""
                 End If
+                myFull.Close()
             End If
             Cursor.Current = Cursors.Default
         Else
@@ -275,7 +276,7 @@ Partial Public Class frmSalesOutlets
                     myCmd.ExecuteScalar()
                     Call PopOutlets()
                 Catch ex As System.Exception
-                    fault = False
+                    fault = True
                     cMsgBoxOK("Ok", "There was an Error Saving the New Outlet Address.", "Error", False, False)
                 End Try
                 If fault = False Then
@@ -360,7 +361,7 @@ Partial Public Class frmSalesOutlets
                 mySQL &= "CUSTOMERNO=" & txtOutletNo.Text & ","
                 mySQL &= "ACCOUNTNO='" & CheckString(txtAccNo.Text) & "',"
                 mySQL &= "NAME='" & CheckString(txtOutletName.Text) & "',"
-                mySQL &= "CREDITLIMIT=" & txtCredLimit.Text & ","
+                mySQL &= "CREDITLIMIT=" & If(Trim(txtCredLimit.Text) = "", "0", txtCredLimit.Text) & ","
                 mySQL &= "STATUS=" & GetID("SYSID", "s3CUSTOMERSTATUS", "STATUS='" & CheckString(cboxStatus.Text) & "'", myDad).ToString & ","
                 mySQL &= "TYPE=" & GetID("SYSID", "s3CUSTOMERTYPES", "DESCRIPTION='" & CheckString(cboxType.Text) & "'", myDad).ToString & ","
                 mySQL &= "DISCOUNT=" & seDisc.Text & ","
