@@ -159,7 +159,8 @@ Partial Public Class frmSalesOutlets
     Private Sub bbiTickCatalogue_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTickCatalogue.ItemClick
         Dim n As Integer
         Dim ThisRow As DataRow = gvRanges.GetDataRow(gvRanges.FocusedRowHandle)
-        gvRanges.ActiveFilterString = "CatType = '" & ThisRow("CatType") & "'"
+        If ThisRow Is Nothing Then Exit Sub
+        gvRanges.ActiveFilterString = "CatType = '" & Replace(ThisRow("CatType").ToString, "'", "''") & "'"
         n = gvRanges.RowCount
         For n = 0 To gvRanges.RowCount - 1
             ThisRow = gvRanges.GetDataRow(n)
@@ -171,7 +172,8 @@ Partial Public Class frmSalesOutlets
     Private Sub bbiUnTickCatalogue_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUnTickCatalogue.ItemClick
         Dim n As Integer
         Dim ThisRow As DataRow = gvRanges.GetDataRow(gvRanges.FocusedRowHandle)
-        gvRanges.ActiveFilterString = "CatType = '" & ThisRow("CatType") & "'"
+        If ThisRow Is Nothing Then Exit Sub
+        gvRanges.ActiveFilterString = "CatType = '" & Replace(ThisRow("CatType").ToString, "'", "''") & "'"
         n = gvRanges.RowCount
         For n = 0 To gvRanges.RowCount - 1
             ThisRow = gvRanges.GetDataRow(n)
