@@ -19,8 +19,8 @@ Public Class frmSalesView
         On Error Resume Next
         ' With On Error Resume Next, any drawing failure here is ignored. When bRemote is True,
         ' only the base background is painted.
-        Dim lgbrush As New System.Drawing.Drawing2D.LinearGradientBrush(Me.ClientRectangle, Color.White, Color.FromArgb(stdCRed, stdCGreen, stdCBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
         If bRemote = True Then Exit Sub
+        Dim lgbrush As New System.Drawing.Drawing2D.LinearGradientBrush(Me.ClientRectangle, Color.White, Color.FromArgb(stdCRed, stdCGreen, stdCBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(lgbrush, Me.ClientRectangle)
         lgbrush.Dispose()
     End Sub
