@@ -190,7 +190,7 @@ Public Class frmSawQueue
             End While
             myQuery.Close()
         Catch ex As Exception
-
+            If myQuery.State = ObjectStateEnum.adStateOpen Then myQuery.Close()
         End Try
         ' This runs even after an error, so the totals match whatever rows made it into the lists.
         CalcRemain()
@@ -329,6 +329,7 @@ Public Class frmSawQueue
 
         Catch myerror As Exception
         End Try
+        myQUERY1.Close()
 
         'and print
         Dim g As Graphics = ppea.Graphics
@@ -363,6 +364,9 @@ Public Class frmSawQueue
         If myRouting <> "" Then
             g.DrawString("Routing: " & myRouting, drinkFont, Brushes.Black, 2, 10 + (intlate * 7))
         End If
+        drinkFont.Dispose()
+        drinkFont2.Dispose()
+        drinkFontBOLD.Dispose()
     End Sub
 
     ''' <summary>
