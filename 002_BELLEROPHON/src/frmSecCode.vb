@@ -71,23 +71,23 @@ Public Class frmSecCode
 
         For cntr = 0 To 100
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             ' Assigns rather than appends, restarting the code each pass.
             tbCode.Text = Chr(p)
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             tbCode.Text = tbCode.Text + Chr(p)
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             tbCode.Text = tbCode.Text + Chr(p)
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             tbCode.Text = tbCode.Text + Chr(p)
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             tbCode.Text = tbCode.Text + Chr(p)
 
-            p = SecureNext(65, 90)
+            p = SecureNext(65, 91)
             tbCode.Text = tbCode.Text + Chr(p)
         Next
     End Sub
@@ -111,6 +111,8 @@ Public Class frmSecCode
                 Loop
             Catch er As Exception
 
+            Finally
+                If AddExpensesetsRS.State = ADODB.ObjectStateEnum.adStateOpen Then AddExpensesetsRS.Close()
             End Try
         End If
     End Sub
