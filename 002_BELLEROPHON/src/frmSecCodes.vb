@@ -85,7 +85,7 @@ Public Class frmSecCodes
         Dim range As UInteger = CUInt(maxValue - minValue)
         Dim buffer(3) As Byte
         ' Draws at or above limit are redrawn so every result is equally likely; for a range of
-        ' 25, 4294967295 Mod 25 = 20, so limit is 4294967275.
+        ' 26, 4294967295 Mod 26 = 21, so limit is 4294967274.
         Dim limit As UInteger = UInteger.MaxValue - (UInteger.MaxValue Mod range)
         Dim value As UInteger
         Do
@@ -101,19 +101,20 @@ Public Class frmSecCodes
         Dim i, icode As Integer
 
         For i = 0 To 100
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = Chr(icode)
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = txtSecCode.Text & Chr(icode)
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = txtSecCode.Text & Chr(icode)
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = txtSecCode.Text & Chr(icode)
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = txtSecCode.Text & Chr(icode)
-            icode = SecureNext(rnd, 65, 90)
+            icode = SecureNext(rnd, 65, 91)
             txtSecCode.Text = txtSecCode.Text & Chr(icode)
         Next
+        rnd.Dispose()
 
         btnAssignCode.Enabled = True
 
