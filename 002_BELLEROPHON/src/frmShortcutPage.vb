@@ -161,6 +161,9 @@ Public Class frmShortcutPage
         ListBoxControl6.DataSource = dataTable1
         ListBoxControl6.DisplayMember = "SCNAME"
 
+        Dim selTag As String = CStr(myGlobalLbl.Tag)
+        myGlobalLbl = New DevExpress.XtraEditors.LabelControl
+        myGlobalLbl.Tag = "0"
         Me.FlowLayoutPanel1.Controls.Clear()
 
         Dim myFont As New Font("Tahoma", 8, FontStyle.Bold)
@@ -218,6 +221,7 @@ Public Class frmShortcutPage
                 myrs.MoveNext()
             End While
         End If
+        ReSelectLabel(selTag)
 
         'make the flow layout panel visible depending if the shortcuts needs to be visible or not
 
@@ -232,10 +236,12 @@ Public Class frmShortcutPage
 
         ' The main form's shortcut panel follows the stored setting. A missing value reads as
         ' False.
-        If myRs2.Fields("SHOWSHORTS").Value = True Then
-            myDad.FlowLayoutPanel1.Visible = True
-        Else
-            myDad.FlowLayoutPanel1.Visible = False
+        If myRs2.RecordCount > 0 Then
+            If myRs2.Fields("SHOWSHORTS").Value = True Then
+                myDad.FlowLayoutPanel1.Visible = True
+            Else
+                myDad.FlowLayoutPanel1.Visible = False
+            End If
         End If
 
         Me.LabelControl6.Visible = True
@@ -243,6 +249,8 @@ Public Class frmShortcutPage
 
         Me.LabelControl9.Visible = True
         Me.LabelControl9.Text = "Currently (" & myrs.RecordCount & ") shortcuts saved"
+        myrs.Close()
+        myRs2.Close()
         FlowLayoutPanel1.Visible = True
     End Sub
     ''' <summary>
@@ -616,6 +624,7 @@ Public Class frmShortcutPage
             ' SCICON is the icon index, so selecting it shows the saved image.
             Me.ImageListBoxControl2.SelectedIndex = myrs.Fields("SCICON").Value
             Me.LabelControl16.Text = "Form to open: " & Me.ListBoxControl7.Text
+            myrs.Close()
 
             Me.PanelControl1.Visible = False
             Me.PanelControl2.Visible = False
@@ -760,6 +769,7 @@ Public Class frmShortcutPage
             End If
 
         End If
+        myRs.Close()
 
     End Sub
 
