@@ -330,13 +330,13 @@ Public Class frmShowReports
         ' focused.
         If XtraTabControl1.SelectedTabPage Is xtpMyReps Then
             If gvMyReports.FocusedRowHandle >= 0 Then
-                RunReport(CStr(gvMyReports.GetRowCellValue(gvMyReports.FocusedRowHandle, "Report Name")))
+                RunReport(Convert.ToString(gvMyReports.GetRowCellValue(gvMyReports.FocusedRowHandle, "Report Name")))
             End If
         End If
 
         If XtraTabControl1.SelectedTabPage Is xtpGroupReps Then
             If gvGroupReports.FocusedRowHandle >= 0 Then
-                RunReport(CStr(gvGroupReports.GetRowCellValue(gvGroupReports.FocusedRowHandle, "Report Name")))
+                RunReport(Convert.ToString(gvGroupReports.GetRowCellValue(gvGroupReports.FocusedRowHandle, "Report Name")))
             End If
         End If
 
@@ -464,12 +464,12 @@ Public Class frmShowReports
     End Sub
     Private Sub gvMyReports_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles gvMyReports.DoubleClick
         If gvMyReports.FocusedRowHandle >= 0 Then
-            RunReport(CStr(gvMyReports.GetRowCellValue(gvMyReports.FocusedRowHandle, "Report Name")))
+            RunReport(Convert.ToString(gvMyReports.GetRowCellValue(gvMyReports.FocusedRowHandle, "Report Name")))
         End If
     End Sub
     Private Sub gvGroupReports_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles gvGroupReports.DoubleClick
         If gvGroupReports.FocusedRowHandle >= 0 Then
-            RunReport(CStr(gvGroupReports.GetRowCellValue(gvGroupReports.FocusedRowHandle, "Report Name")))
+            RunReport(Convert.ToString(gvGroupReports.GetRowCellValue(gvGroupReports.FocusedRowHandle, "Report Name")))
         End If
     End Sub
 End Class
