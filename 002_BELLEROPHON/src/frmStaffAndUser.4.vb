@@ -227,8 +227,8 @@ Partial Public Class frmStaffAndUser
             txtUserName.Properties.ReadOnly = True
             lblUserName.Text = "User Name"
             txtUserName.Text = CType(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "UserName"), String)
-            cboxAccess.Text = CType(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "Lvl"), String)
-            cboxCustType.Text = CType(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "CustType"), String)
+            cboxAccess.Text = Convert.ToString(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "Lvl"))
+            cboxCustType.Text = Convert.ToString(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "CustType"))
             chkUserEnabled.Checked = CType(gvStaff.GetRowCellValue(gvStaff.FocusedRowHandle, "User Enabled"), Boolean)
             btnSaveUser.Visible = False
             btnUpdateUser.Visible = True
@@ -250,6 +250,7 @@ Partial Public Class frmStaffAndUser
             strPassword = cmd.ExecuteScalar
             txtPassword.Text = Decrypt(strPassword)
         Catch ex As Exception
+            txtPassword.Text = ""
         End Try
     End Sub
 
