@@ -51,7 +51,7 @@ Partial Public Class frmStaffAndUser
             End If
             clboxOpts.Items(2).CheckState = mychkState
 
-            If myRs.Fields("CANSELL").Value = True Then
+            If s3GBCode.FixNullBool(myRs.Fields("CANSELL").Value) Then
                 mychkState = CheckState.Checked
             Else
                 mychkState = CheckState.Unchecked
@@ -96,9 +96,14 @@ Partial Public Class frmStaffAndUser
                     End With
                     M = Nothing
                     fStream = New FileStream(s3GBCode.cnstFILEPATH & "s3TmpImg.tmp", FileMode.Open, FileAccess.Read)
-                    img = Image.FromStream(fStream)
-                    pbStaffImage.Image = img
-                    fStream.Close()
+                    Try
+                        Using myTmpImage As Image = Image.FromStream(fStream)
+                            img = New Bitmap(myTmpImage)
+                        End Using
+                        pbStaffImage.Image = img
+                    Finally
+                        fStream.Close()
+                    End Try
                 End If
             Catch ex As Exception
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Retrieving the Image.", "Error", False, False)
@@ -248,7 +253,7 @@ Partial Public Class frmStaffAndUser
                     Call PopUsersLIST(0)
                 End If
             Catch ex As Exception
-
+                s3GBCode.cMsgBoxOK("Ok", "There was an Error Saving the Staff Details.", "Error", False, False)
             End Try
             Try
                 If bCont = True Then
@@ -306,6 +311,8 @@ Partial Public Class frmStaffAndUser
                     Else
                         bCont = True
                     End If
+                Else
+                    bCont = True
                 End If
             Else
                 bCont = True
@@ -354,6 +361,7 @@ Partial Public Class frmStaffAndUser
                         myComm.Connection = myDad.myOleConnection
                         myComm.ExecuteScalar()
                     End If
+                    myRS2.Close()
 
                     Dim M As ADODB.Stream
 
