@@ -305,6 +305,7 @@ Partial Public Class frmStaffAndUser
                             cMsgBoxOK("Ok", "The user '" + gvStaff.GetRowCellValue(n, "UserName") + "' already has a reset message waiting for them. They must attempt to login before it can be cleared.", "Information", False, False)
                         Else
 
+                            myCheck = False
                             Try
                                 SystemALERT(myDad, gvStaff.GetRowCellValue(n, "USERID").ToString, "EVERYBODYOUT")
                             Catch ErrInfo2
@@ -338,6 +339,7 @@ Partial Public Class frmStaffAndUser
                                     i.ExecuteScalar()
                                     myValue = True
                                 Catch ErrInfo
+                                    cMsgBoxOK("Ok", "Error recording the logout for the user '" + gvStaff.GetRowCellValue(n, "UserName") + "'.", "Error", False, False)
                                 End Try
                             End If
                         End If
@@ -448,8 +450,12 @@ Partial Public Class frmStaffAndUser
                 For n = 0 To gvStaff.RowCount - 1
                     If gvStaff.GetRowCellValue(n, "Tick") = True Then
                         If gvStaff.GetRowCellValue(n, "USERID") <> -1 Then
-                            SystemALERT(myDad, gvStaff.GetRowCellValue(n, "USERID"), "EVERYBODYOUT")
-                            c = True
+                            Try
+                                SystemALERT(myDad, gvStaff.GetRowCellValue(n, "USERID"), "EVERYBODYOUT")
+                                c = True
+                            Catch ErrInfo2 As Exception
+                                cMsgBoxOK("Ok", "Unable to kick the user '" + gvStaff.GetRowCellValue(n, "UserName") + "'.", "Error", False, False)
+                            End Try
                         End If
 
                         gvStaff.SetRowCellValue(n, "Tick", False)
