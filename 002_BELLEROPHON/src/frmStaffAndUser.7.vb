@@ -63,10 +63,12 @@ Partial Public Class frmStaffAndUser
 
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error Saving New User.", "Error", False, False)
+                        Exit Sub
                     End Try
+                    Dim SqlMyte As frmBellerophon = Nothing
                     Try
                         'NOW CREATE SQL LOGIN 
-                        Dim SqlMyte As New frmBellerophon
+                        SqlMyte = New frmBellerophon
                         Dim SQLLoginStr As String = ""
                         Dim sConnectString_ExpressB As String = "Provider=SQLOLEDB;Data Source=" & cnstSERVERNAME & ";Integrated Security=SSPI;"
                         Dim sConnectString_StandardB As String = "Provider=sqloledb;User ID=<db user>; pwd=<db password>; Data Source=" & cnstSERVERNAME & "; Trusted_Connection=True;Initial Catalog=" & cnstDBNAME & ";"
@@ -111,6 +113,12 @@ Partial Public Class frmStaffAndUser
                         SqlMyte.Close()
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error Adding Login Details to Server. Check Login Details don't already exist in Database.", "Error", False, False)
+                    Finally
+                        If SqlMyte IsNot Nothing Then
+                            SqlMyte.myOleConnection.Close()
+                            If SqlMyte.myConnection.State = ADODB.ObjectStateEnum.adStateOpen Then SqlMyte.myConnection.Close()
+                            SqlMyte.Dispose()
+                        End If
                     End Try
                     PopUsersLIST(0)
                     cMsgBoxOK("Ok", "The New User details have been Saved.", "Save Complete", False, False)
@@ -151,8 +159,9 @@ Partial Public Class frmStaffAndUser
             myCmd.ExecuteScalar()
 
             'Now update the SQL login details
+            Dim SqlMyte As frmBellerophon = Nothing
             Try
-                Dim SqlMyte As New frmBellerophon
+                SqlMyte = New frmBellerophon
                 Dim SQLLoginStr As String = ""
                 Dim sConnectStringB As String = "Provider=sqloledb;User ID=<db user>; pwd=<db password>; Data Source=" & cnstSERVERNAME & "; Initial Catalog=" & cnstDBNAME & ";Trusted_Connection=True;"
                 SqlMyte.myConnection.ConnectionString = sConnectStringB
@@ -172,6 +181,12 @@ Partial Public Class frmStaffAndUser
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Error updating login details to server.", "Error", False, False)
                 PopUsersLIST(0)
+            Finally
+                If SqlMyte IsNot Nothing Then
+                    SqlMyte.myOleConnection.Close()
+                    If SqlMyte.myConnection.State = ADODB.ObjectStateEnum.adStateOpen Then SqlMyte.myConnection.Close()
+                    SqlMyte.Dispose()
+                End If
             End Try
 
 
@@ -228,12 +243,14 @@ Partial Public Class frmStaffAndUser
     End Sub
 
     Private Sub PrintBarCode()
-        Dim pd As New System.Drawing.Printing.PrintDocument
-        Dim Ppd As New PrintDialog
+        Using pd As New System.Drawing.Printing.PrintDocument
+        Using Ppd As New PrintDialog
         pd.DocumentName = "User Login"
         pd.DefaultPageSettings.PaperSize = Ppd.PrinterSettings.DefaultPageSettings.PaperSize
         AddHandler pd.PrintPage, AddressOf PrintDocumentOnPrintPageFromDLL
         pd.Print()
+        End Using
+        End Using
     End Sub
 
     Private Sub PrintDocumentOnPrintPageFromDLL(ByVal sender As Object, ByVal ppea As System.Drawing.Printing.PrintPageEventArgs)
@@ -246,7 +263,7 @@ Partial Public Class frmStaffAndUser
         Dim leftMargin As Short = 0
 
 
-        Dim fnt As New Font("Tahoma", 12, FontStyle.Bold)
+        Using fnt As New Font("Tahoma", 12, FontStyle.Bold)
 
         Barcode1.RefreshPrinterDPI()
         Barcode1.RefreshImage()
@@ -258,6 +275,7 @@ Partial Public Class frmStaffAndUser
         g.DrawString("PDA User Login Barcode", fnt, Brushes.Black, 2, 7)
         g.DrawString("User Name: " & txtUserName.Text, fnt, Brushes.Black, 2, 12)
         g.DrawImage(mf, 2, 17)
+        End Using
 
     End Sub
 
