@@ -125,7 +125,7 @@ Public Class frmStaffNew
                 For EachItem = 0 To myCount - 1
                     myText = myADO.Fields("FORENAME").Value + " " + myADO.Fields("SURNAME").Value
                     myDivision = myADO.Fields("DIVISION").Value
-                    myDepartment = myADO.Fields("DEPARTMENT").Value
+                    myDepartment = FixNull(myADO.Fields("DEPARTMENT").Value.ToString)
                     myUserID = myADO.Fields("SYSID").Value
                     myitem = New ListViewItem(myUserID.ToString, 0)
                     ' Enabled staff show green and disabled staff red; a null ENABLED is read
@@ -366,9 +366,14 @@ Public Class frmStaffNew
                     End With
                     myStream = Nothing
                     myFile = New System.IO.FileStream(cnstFILEPATH & "s3TmpImg.tmp", IO.FileMode.Open, IO.FileAccess.Read)
-                    myImage = System.Drawing.Image.FromStream(myFile)
+                    Try
+                        Using myTmpImage As Image = System.Drawing.Image.FromStream(myFile)
+                            myImage = New Bitmap(myTmpImage)
+                        End Using
+                    Finally
+                        myFile.Close()
+                    End Try
                     pbStaffImage.Image = myImage
-                    myFile.Close()
                     lNoImage.Visible = False
                     myUserImage = True
                 End If
@@ -428,9 +433,8 @@ Public Class frmStaffNew
                     End If
                 Else
                     myOutlet = 0
-                    ' Not selling means no outlet rows: rows under the current label key are
-                    ' deleted and RETAILOUTLET is stored as 0.
-                    DelData("s3STAFFOUTLETS", "sSTAFFOUTLETID=" & lblSTAFFOUTLETID.Text)
+                    ' Not selling means no outlet rows: the new record owns no group, so nothing
+                    ' is deleted and RETAILOUTLET is stored as 0.
                 End If
                 ' Checked before any insert, so a seller with an empty outlet list writes nothing.
                 If clearSO = True Then
@@ -830,6 +834,7 @@ Public Class frmStaffNew
                         myCMD.Connection = myConn.myOleConnection
                         myCMD.ExecuteScalar()
                     End If
+                    myADO2.Close()
                     Dim myADO As New ADODB.Recordset
                     Dim myStream As New ADODB.Stream
                     mySQL = "SELECT * FROM s3STAFFIMAGES WHERE STAFFID=" & lviewUsers.SelectedItems(0).SubItems(0).Text
@@ -898,7 +903,9 @@ Public Class frmStaffNew
     Private Sub pbStaffImage_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbStaffImage.DoubleClick
         If pbStaffImage.Image IsNot Nothing Then
             Dim myFullImage As New frmImageView
-            myFullImage.lTopBar.Text = lviewUsers.SelectedItems(0).SubItems(1).Text
+            If lviewUsers.SelectedItems.Count > 0 Then
+                myFullImage.lTopBar.Text = lviewUsers.SelectedItems(0).SubItems(1).Text
+            End If
             myFullImage.PictureBox2.Image = pbStaffImage.Image
             myFullImage.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
             myFullImage.WindowState = FormWindowState.Maximized
