@@ -165,6 +165,7 @@ Public Class frmStaffRole
         If numFound = 0 Then
             lblStaffRoleEdit.Text = "There was no task found matching that."
             lsbRoleEdit.Items.Clear()
+            rs.Close()
             Exit Sub
         End If
 
@@ -251,7 +252,13 @@ Public Class frmStaffRole
     End Sub
 
     Private Sub btnUpdateRole_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdateRole.Click
-        updateRole()
+        If lsbRoleEdit.SelectedItem Is Nothing Then
+            cMsgBoxOK("OK", "Please Select A Role.", "Error", False, False)
+        ElseIf txtCustRole.Text <> "" Then
+            updateRole()
+        Else
+            cMsgBoxOK("OK", "New Role Cannot Be Blank.", "Error", False, False)
+        End If
     End Sub
 
     Private Sub lsbRoleEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsbRoleEdit.Click
@@ -307,6 +314,7 @@ Public Class frmStaffRole
         If numFound = 0 Then
             lblStaffRoleDel.Text = "There was no task found matching that."
             lsbDelRole.Items.Clear()
+            rs.Close()
             Exit Sub
         End If
 
@@ -327,13 +335,18 @@ Public Class frmStaffRole
     Private Sub btnDelRole_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelRole.Click
         Dim Num As Integer
         Dim Cmd As New System.Data.OleDb.OleDbCommand
-        Dim ID As Long = getID("agJobRoles", "sJobRole", (lsbRoleEdit.Text), "sysJobRoles")
+        Dim strRole As String = lblRoleDelName.Text
+        If strRole = "" Then
+            cMsgBoxOK("OK", "Please Select A Role.", "Error", False, False)
+            Exit Sub
+        End If
+        Dim ID As Long = getID("agJobRoles", "sJobRole", strRole, "sysJobRoles")
         Dim Sql As String = "Delete From agJobRoles Where sysJobRoles = " & ID.ToString
         Cmd.CommandText = Sql
         Cmd.Connection = myDad.myOleConnection
         ' A role still referenced in agAssignRoleTask is refused before the user is asked to
         ' confirm.
-        Num = numFound("agAssignRoleTask", "iRoleID", "iRoleID=" & getID("agJobRoles", "sJobRole", CStr(lsbRoleEdit.Text), "sysJobRoles"))
+        Num = numFound("agAssignRoleTask", "iRoleID", "iRoleID=" & ID.ToString)
 
         If Num > 0 Then
             cMsgBoxOK("OK", "I'm afraid that role has got " & Num & " tasks assigned to it and cannot be removed.", "Error", False, False)
@@ -349,13 +362,13 @@ Public Class frmStaffRole
                     Cmd.Connection = myDad.myOleConnection
                     Cmd.ExecuteNonQuery()
 
-                    audit(myDad.UserId, "agJobRoles", "Delete", getID("agJobRoles", "sJobRole", (lsbRoleEdit.Text), "sysJobRoles"), myDad)
+                    audit(myDad.UserId, "agJobRoles", "Delete", ID, myDad)
 
                     lblStaffRoleDel.Text = "The role " & lblRoleDelName.Text & " has now been removed."
                     If lsbRoleEdit.Visible = True Then
                         ' The list item is removed only while the edit list is shown. Otherwise
                         ' the list keeps the deleted name until the next search.
-                        lsbRoleEdit.Items.RemoveAt(lsbRoleEdit.Items.IndexOf(lsbRoleEdit.SelectedItem))
+                        lsbRoleEdit.Items.Remove(strRole)
                     End If
                     blnChanged = True
                 End If
@@ -367,7 +380,7 @@ Public Class frmStaffRole
 
     End Sub
     Private Sub lsbDelRole_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsbDelRole.SelectedIndexChanged
-
+        lblRoleDelName.Text = lsbDelRole.Text
     End Sub
     Public Function numFound(ByVal tbl As String, ByVal field As String, ByVal clause As String) As Integer
         Dim Cmd As New System.Data.OleDb.OleDbCommand
@@ -401,8 +414,13 @@ Public Class frmStaffRole
 
         rs.ActiveConnection = myDad.myConnection
         rs.Open(sql)
-        If rs.EOF Then Return 0 Else rs.MoveFirst()
-        Return rs.Fields(idField).Value
+        If rs.EOF Then
+            rs.Close()
+            Return 0
+        End If
+        rs.MoveFirst()
+        getID = rs.Fields(idField).Value
+        rs.Close()
 
     End Function
     Private Sub frmStaffRole_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -472,7 +490,9 @@ Public Class frmStaffRole
     End Sub
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
-        If txtCustRole.Text <> "" Then
+        If lsbRoleEdit.SelectedItem Is Nothing Then
+            cMsgBoxOK("OK", "Please Select A Role.", "Error", False, False)
+        ElseIf txtCustRole.Text <> "" Then
             updateRole()
         Else
             cMsgBoxOK("OK", "New Role Cannot Be Blank.", "Error", False, False)
