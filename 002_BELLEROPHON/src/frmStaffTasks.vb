@@ -10,7 +10,7 @@ Public Class frmStaffTasks
         XtraTabControl1.SelectedTabPage = XtraTabPage1
         ' Only one embedded screen is kept on this page, so whatever screen was shown before is
         ' taken off it here.
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         ' A form must have TopLevel set to False before it can be added to another control's
         ' Controls collection, otherwise Windows Forms throws.
@@ -56,7 +56,7 @@ Public Class frmStaffTasks
         frmP.action = "edit"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -73,7 +73,7 @@ Public Class frmStaffTasks
         frmP.action = "del"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -85,7 +85,7 @@ Public Class frmStaffTasks
 
     Private Sub BarButtonItem1_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         Dim frmP As New frmTaskAssign
 
@@ -114,7 +114,7 @@ Public Class frmStaffTasks
         frmP.action = "add"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -148,7 +148,7 @@ Public Class frmStaffTasks
         frmP.action = "add"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -185,7 +185,7 @@ Public Class frmStaffTasks
         frmP.action = "edit"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
         frmP.splitPage(False)
         frmP.TopLevel = False
         frmP.Visible = True
@@ -203,7 +203,7 @@ Public Class frmStaffTasks
         frmP.action = "del"
 
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -219,7 +219,7 @@ Public Class frmStaffTasks
         frmP.myDad = myDad
       
         XtraTabControl1.SelectedTabPage = XtraTabPage1
-        XtraTabPage1.Controls.Clear()
+        ClearEmbeddedScreen()
 
         frmP.TopLevel = False
         frmP.Visible = True
@@ -229,6 +229,15 @@ Public Class frmStaffTasks
         frmP.BringToFront()
         XtraTabPage1.Controls.Add(frmP)
 
+    End Sub
+
+    Private Sub ClearEmbeddedScreen()
+        Dim oldControls(XtraTabPage1.Controls.Count - 1) As Control
+        XtraTabPage1.Controls.CopyTo(oldControls, 0)
+        XtraTabPage1.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
     End Sub
 
 #Region "help"
