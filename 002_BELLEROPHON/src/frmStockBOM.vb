@@ -98,6 +98,7 @@ Public Class frmStockBOM
                 rHAND.MoveNext()
             Loop
         End If
+        rHAND.Close()
     End Sub
 
 #End Region
@@ -360,7 +361,7 @@ Public Class frmStockBOM
                             Try
                                 'Insert...
                                 sSQL = "INSERT INTO s3BILLOFMATERIALS(SYSID,bCHILD,bSTOCKID,bQTY,bHANDING,bCHILDORDER, SIDENUMBER, OFFSETX, OFFSETY, OFFSETZ) VALUES "
-                                sSQL = sSQL & "(" & s3GBCode.GetNewSeed(myDad).ToString() & "," & iSTOCKID.ToString & "," & frmStock.recordID.ToString & "," & Str(Val(txtQty.Text)) & ", " & iHand & ", " & Str(s3GBCode.CondRecordCount(myDad, "s3BILLOFMATERIALS", "bSTOCKID=" & frmStock.recordID.ToString) + txtQty.Text)
+                                sSQL = sSQL & "(" & s3GBCode.GetNewSeed(myDad).ToString() & "," & iSTOCKID.ToString & "," & frmStock.recordID.ToString & "," & Str(Val(txtQty.Text)) & ", " & iHand & ", " & Str(s3GBCode.CondRecordCount(myDad, "s3BILLOFMATERIALS", "bSTOCKID=" & frmStock.recordID.ToString) + 1)
                                 ' Offsets start at 0. The side number is taken from the Side
                                 ' Number box.
                                 sSQL &= "," & s3GBCode.FixNullInt(txtSideNumber.Text) & ", 0,0,0)"
@@ -676,7 +677,7 @@ Public Class frmStockBOM
                 sNN = NewRECID.ToString
                 userid = myDad.UserId
                 Dim sJul As String = Format(Now, "MM/dd/yyyy")
-                Dim sTime As String = Format(Now, "hh:mm:ss")
+                Dim sTime As String = Format(Now, "HH:mm:ss")
                 Dim sGetRec As Long
                 Dim StockDef As Long
                 Dim StockID As Long
@@ -837,14 +838,14 @@ Public Class frmStockBOM
         Dim sSQL As String
         Dim NewRECID As String = s3GBCode.GetNewSeed(myDad).ToString()
         ' MainCode goes to bSTOCKID and ChildCode to bCHILD. Quantity is 1 and handing "U".
-        ' bCHILDORDER is left to the table default, and a failed insert is ignored.
+        ' bCHILDORDER is left to the table default, and a failed insert is reported.
         sSQL = "INSERT INTO s3BILLOFMATERIALS (SYSID,bSTOCKID,bCHILD,bQTY,bHANDING) VALUES (" & NewRECID.ToString & "," & MainCode.ToString & "," & ChildCode.ToString & ",1," & frmStock.frmDetails.GetSYSIDfromTEXT("s3ORDERHANDING", "hCODE", "U").ToString() & ")"
         cmd.Connection = myDad.myOleConnection
         cmd.CommandText = sSQL
         Try
             cmd.ExecuteScalar()
         Catch exc As Exception
-
+            s3GBCode.cMsgBoxOK("OK", "There was an error linking the part to its bill of materials", "Error", False, False)
         End Try
     End Sub
 
@@ -927,7 +928,7 @@ Public Class frmStockBOM
 
         Dim i As Integer
         For i = 0 To treeBom.Nodes.Count - 1
-            Dim tlNode As DevExpress.XtraTreeList.Nodes.TreeListNode = treeBom.GetNodeByVisibleIndex(i)
+            Dim tlNode As DevExpress.XtraTreeList.Nodes.TreeListNode = treeBom.Nodes.Item(i)
             Dim iSideNumber As Integer = s3GBCode.FixNullInt(tlNode.Item(treeBom.Columns("SideNumber")))
             Dim iOffSetX As Integer = s3GBCode.FixNullInt(tlNode.Item(treeBom.Columns("OffSetX")))
             Dim iOffSetY As Integer = s3GBCode.FixNullInt(tlNode.Item(treeBom.Columns("OffSetY")))
@@ -1044,6 +1045,11 @@ Public Class frmStockBOM
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
 
             Dim iSTOCKID As Integer = s3GBCode.GetID("SSTOCKID", "S3STOCKDESCRIPTION", "SOURCODE = '" & Replace(txtCode.Text, "'", "''") & "'", myDad)
+            If iSTOCKID <= 0 Then
+                s3GBCode.cMsgBoxOK("Ok", "A '" & txtCode.Text & "' was not Found.", "Not Found", False, False)
+                Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Arrow
+                Exit Sub
+            End If
             Dim iHand As Integer = s3GBCode.GetID("SYSID", "S3ORDERHANDING", "HCODE = '" & Replace(cbHanding.Text, "'", "''") & "'", myDad)
             Dim sSQL As String = ""
             Dim rowBOM As System.Data.DataRow = grdViewBOM2.GetDataRow(grdViewBOM2.FocusedRowHandle)
@@ -1193,7 +1199,8 @@ Public Class frmStockBOM
                     getBOM(frmStock.recordID, iFocusRow)
 
                 Catch exc As Exception
-
+                    s3GBCode.cMsgBoxOK("OK", "Error updating the swappable item.", "Error", True, True)
+                    getBOM(frmStock.recordID, iFocusRow)
                 End Try
 
 
