@@ -8,6 +8,13 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class frmStockColours
     Inherits System.Windows.Forms.Form
 
+    Private lastStockVals As frmStockVals
+
+    Private Sub frmStockColours_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If lastStockVals IsNot Nothing Then lastStockVals.Dispose()
+        lastStockVals = Nothing
+    End Sub
+
     ''' <summary>
     ''' Reloads the colour grid for stock recID, recalculates the average cost and stock value, and
     ''' shows or hides the valuation panel.
@@ -96,6 +103,7 @@ Partial Public Class frmStockColours
             txtColourLevAtLoc.Enabled = True
         Else
             txtColourLocationMax.Enabled = False
+            txtColourLocation.Enabled = False
             txtColourBase.Enabled = False
             txtColourRow.Enabled = False
             txtColourRack.Enabled = False
@@ -117,7 +125,14 @@ Partial Public Class frmStockColours
             stockVals.clbProdTypes.Items(0).CheckState = CheckState.Checked
             stockVals.getValuations(recID)
             ' Clearing the panel stops repeated refreshes from stacking titles and grids.
+            Dim oldControls(pnlStockVals.Controls.Count - 1) As System.Windows.Forms.Control
+            pnlStockVals.Controls.CopyTo(oldControls, 0)
             pnlStockVals.Controls.Clear()
+            For Each oldControl As System.Windows.Forms.Control In oldControls
+                oldControl.Dispose()
+            Next
+            If lastStockVals IsNot Nothing Then lastStockVals.Dispose()
+            lastStockVals = stockVals
             txtTitle = New DevExpress.XtraEditors.TextEdit
             pnlStockVals.Controls.Add(txtTitle)
             txtTitle.Dock = DockStyle.Top
