@@ -110,6 +110,8 @@ Partial Public Class frmStockColours
             txtColourBay.Enabled = False
             txtColourLevAtLoc.Enabled = False
         End If
+        ' A loaded item reads its colour afresh, even where it has the colour last shown.
+        selColourID = 0
         ColourChanged()
 
         If chViewVals.Checked Then

@@ -7,12 +7,6 @@ Partial Public Class frmStockColours
 
     Public Sub ColourChanged()
 
-        ' The selected colour and stock-colour IDs are cleared before each row change and set
-        ' again from the focused row.
-        selColourID = 0
-        colID = 0
-        colID2 = 0
-
         If Me.grdViewColours.RowCount > 0 Then
             Dim myOleCommand As New OleDbCommand
             Dim currRow As DataRow
@@ -101,6 +95,11 @@ Partial Public Class frmStockColours
             ' With no rows in the grid, locationID is reset and the level fields are cleared
             ' through GetColourLevels(0).
             locationID = 0
+            ' The selected colour and stock-colour IDs are cleared so the next focused row is
+            ' set again from that row.
+            selColourID = 0
+            colID = 0
+            colID2 = 0
             GetColourLevels(0)
         End If
     End Sub
@@ -362,6 +361,7 @@ Partial Public Class frmStockColours
                     End Try
 
                 End If
+                rsTemp.Close()
             Else
                 selColour = ""
 
