@@ -47,6 +47,7 @@ Partial Public Class frmStockColours
                 s3GBCode.cMsgBoxOK("Ok", "You cannot Remove a Location until you have set the 'Level at Location' to 0.", "Remove Location", False, False)
             End If
         Catch ex As Exception
+            s3GBCode.cMsgBoxOK("OK", "Error removing stock location.", "Error", True, True)
         End Try
     End Sub
 
@@ -60,6 +61,9 @@ Partial Public Class frmStockColours
         Dim curRowToChangeLocID As Integer
 
         Dim sOrigBase As String = txtColourBase.Text
+        Dim sOrigRow As String = txtColourRow.Text
+        Dim sOrigRack As String = txtColourRack.Text
+        Dim sOrigBay As String = txtColourBay.Text
 
         Dim strLocaSql As String = "SELECT * FROM S3STOCKLOCATIONS ORDER BY BASE, ROW, RACK, BAY"
         ' ShowLookupGrid fills txtColourBase and returns the chosen SYSID. Only a value above zero
@@ -95,6 +99,9 @@ Partial Public Class frmStockColours
                 End Try
             Else
                 txtColourBase.Text = sOrigBase
+                txtColourRow.Text = sOrigRow
+                txtColourRack.Text = sOrigRack
+                txtColourBay.Text = sOrigBay
                 If bPromptOnCancel = True Then frmStock.updatePrompt(False, "colours")
             End If
         End If
@@ -230,7 +237,9 @@ Partial Public Class frmStockColours
                         updatedLevel = "sONORDER"
                 End Select
                 Dim tempSql As String = "SELECT " & updatedLevel & " FROM s3STOCKLEVELS where sStockID=" & frmStock.recordID & " AND sCOLOURID=" & colID2
+                If sender.name = "txtColourLevAtLoc" Then tempSql = "SELECT SNOATLOCATION FROM s3STOCKLOCLEVEL WHERE SYSID = ?"
                 Dim locComDat As OleDb.OleDbCommand = New OleDb.OleDbCommand(tempSql, myDad.myOleConnection)
+                If sender.name = "txtColourLevAtLoc" Then locComDat.Parameters.AddWithValue("@SYSID", locationID)
                 sender.text = s3GBCode.FixNullInt(locComDat.ExecuteScalar)
             Else
                 ' Any change still pending is saved before the new value is applied, so only one
