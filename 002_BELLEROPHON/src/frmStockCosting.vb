@@ -18,16 +18,21 @@ Public Class frmStockCosting
 
         ' The index order of rgPricing (average, best, worst) is what maps to the cost type
         ' string. Unchecking chUseBInPrice sets the index to -1, which ends up in Case Else.
-        Select Case rgPricing.SelectedIndex
-            Case 0
-                getCosting2(stockID, "Average")
-            Case 1
-                getCosting2(stockID, "Best")
-            Case 2
-                getCosting2(stockID, "Worst")
-            Case Else
-                cMsgBoxOK("OK", "You haven't selected a pricing type.", "Error", True, True)
-        End Select
+        ' getCosting2 passes a failed cost update on, so it is reported here.
+        Try
+            Select Case rgPricing.SelectedIndex
+                Case 0
+                    getCosting2(stockID, "Average")
+                Case 1
+                    getCosting2(stockID, "Best")
+                Case 2
+                    getCosting2(stockID, "Worst")
+                Case Else
+                    cMsgBoxOK("OK", "You haven't selected a pricing type.", "Error", True, True)
+            End Select
+        Catch ex As Exception
+            cMsgBoxOK("OK", ex.ToString, "Error on Cost update", True, True)
+        End Try
 
         Cursor.Current = System.Windows.Forms.Cursors.Arrow
     End Sub
@@ -68,6 +73,7 @@ Public Class frmStockCosting
         adoCN.ActiveConnection = myDad.myConnection
 
         adoCN.Open("SELECT * FROM S3STOCKCOLOURS WHERE SSTOCKID = " & thisStockID & " ORDER BY sCOLOURID")
+        Try
 
         cmd.CommandText = "SELECT COUNT(SYSID) FROM S3STOCKCOLOURS WHERE SSTOCKID = " & thisStockID
         cmd.Connection.Open()
@@ -117,7 +123,7 @@ Public Class frmStockCosting
                         End Select
 
                     End If
-                    TotIDs &= TotCostsM & "', SCOSTTYPE = '" & costType & "' WHERE SCOLOURID = " & adoCN.Fields("SCOLOURID").Value & " AND SSTOCKID = " & thisStockID & ";"
+                    TotIDs &= TotCostsM.ToString(System.Globalization.CultureInfo.InvariantCulture) & "', SCOSTTYPE = '" & costType & "' WHERE SCOLOURID = " & adoCN.Fields("SCOLOURID").Value & " AND SSTOCKID = " & thisStockID & ";"
 
                     pbBatch.PerformStep()
                     pbBatch.Update()
@@ -134,20 +140,23 @@ Public Class frmStockCosting
         If Not TotIDs = "" Then
             cmd.CommandText = TotIDs
 
-            ' An error in the batch is swallowed. The label and the colours page are only
+            ' An error in the batch is passed on to the caller. The label and the colours page are only
             ' refreshed when the batch succeeds.
             Try
                 cmd.ExecuteScalar()
                 LabelControl8.Text = "Last costing run: " & costType
                 frmStock.frmColours.updatePage(frmStock.recordID)
             Catch ex As Exception
+                Throw
             End Try
 
         End If
 
+        Finally
         'we need to close the recordset
         cmd.Connection.Close()
-        adoCN.Close()
+        If adoCN.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCN.Close()
+        End Try
         pbBatch.Position = pbBatch.Properties.Minimum
     End Sub
 
@@ -238,7 +247,7 @@ Public Class frmStockCosting
                     Do While Not adoCN.EOF
                         ' Each product is costed and saved on its own, so an error partway through
                         ' leaves the products already done updated.
-                        getCosting2(adoCN.Fields("sSTOCKID").Value.ToString, pricingSetting)
+                        getCosting2(adoCN.Fields("SOURCODE").Value.ToString, pricingSetting)
                         adoCN.MoveNext()
                         pbBatch.PerformStep()
                         pbBatch.Update()
@@ -247,6 +256,8 @@ Public Class frmStockCosting
                     cMsgBoxOK("OK", "Success", "Cost Update", False, True)
                 Catch ex As Exception
                     cMsgBoxOK("OK", ex.ToString, "Error on Batch Cost update", True, True)
+                Finally
+                    If adoCN.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCN.Close()
                 End Try
             End If
 
@@ -281,7 +292,7 @@ Public Class frmStockCosting
                     adoCN.MoveFirst()
 
                     Do While Not adoCN.EOF
-                        getCosting2(adoCN.Fields("sSTOCKID").Value.ToString, pricingSetting)
+                        getCosting2(adoCN.Fields("SOURCODE").Value.ToString, pricingSetting)
                         adoCN.MoveNext()
                         pbBatch.PerformStep()
                         pbBatch.Update()
@@ -292,6 +303,8 @@ Public Class frmStockCosting
 
                     cMsgBoxOK("OK", ex.ToString, "Error on Batch Cost update", True, True)
 
+                Finally
+                    If adoCN.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCN.Close()
                 End Try
             End If
         End If
@@ -435,7 +448,7 @@ Public Class frmStockCosting
             UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", tbTotAv.Text)
 
         Catch ex As Exception
-
+            cMsgBoxOK("OK", ex.ToString, "Error", True, True)
         End Try
 
 
