@@ -413,10 +413,13 @@ Public Class frmStockCustTypeBlock
         myComm.Connection = myDad.myOleConnection
         myComm.CommandText = sSQL
 
+        Dim bAdded As Boolean = False
+
         Try
             myComm.ExecuteScalar()
+            bAdded = True
 
-            ' Runs only when the insert succeeded, while DelBlankOpts below runs either way.
+            ' Runs only when the insert succeeded, as does DelBlankOpts below.
             GetCustTypeBlockDetails()
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error adding the blocking option to the customer type.", "Error", False, False)
@@ -424,7 +427,7 @@ Public Class frmStockCustTypeBlock
 
         'DEL ANY BLANKS
         Try
-            DelBlankOpts()
+            If bAdded Then DelBlankOpts()
         Catch ex As Exception
 
         End Try
@@ -436,9 +439,20 @@ Public Class frmStockCustTypeBlock
         Dim sSQL As String = ""
         Dim myComm As New System.Data.OleDb.OleDbCommand
 
+        Dim sCondition As String = ""
+
         ' Only AddNewCust writes -1 into iCUSTTYPEID or iCUSTID. AddBlockOpt and the copy put 0 on
-        ' the unused side, so real options are left in place.
-        sSQL = "DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE iCUSTTYPEID=-1 OR iCUSTID=-1"
+        ' the unused side, so real options are left in place. Only the focused entry's
+        ' placeholder is removed.
+        If gvBlocked.GetRowCellValue(gvBlocked.FocusedRowHandle, "CUSTTYPEID") <> 0 Then
+            sCondition = " AND iCUSTTYPEID=?"
+            myComm.Parameters.AddWithValue("@iCUSTTYPEID", gvBlocked.GetRowCellValue(gvBlocked.FocusedRowHandle, "CUSTTYPEID"))
+        Else
+            sCondition = " AND iCUSTID=?"
+            myComm.Parameters.AddWithValue("@iCUSTID", gvBlocked.GetRowCellValue(gvBlocked.FocusedRowHandle, "CUSTID"))
+        End If
+
+        sSQL = "DELETE FROM agSTOCKCUSTTYPEBLOCK WHERE (iCUSTTYPEID=-1 OR iCUSTID=-1)" & sCondition
 
         myComm.Connection = myDad.myOleConnection
         myComm.CommandText = sSQL
