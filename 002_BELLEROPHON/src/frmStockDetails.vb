@@ -131,6 +131,9 @@ Public Class frmStockDetails
             End If
 
             Dim i3 As Integer = 0
+            For i3 = 0 To chLBPostTypes.ItemCount - 1
+                chLBPostTypes.Items(i3).CheckState = CheckState.Unchecked
+            Next
             If s3GBCode.FixNullBool(recSTOCK.Fields("bPOSTALITEM").Value) = True Then
                 strSQL = "SELECT agDISPATCHTYPES.sNAME FROM agSTOCKPOSTDETAILS INNER JOIN agDISPATCHTYPES ON agSTOCKPOSTDETAILS.sPostType = agDISPATCHTYPES.SYSDISPATCHTYPES WHERE SSTOCKID = " & frmStock.recordID
                 rec.Open(strSQL)
@@ -148,6 +151,7 @@ Public Class frmStockDetails
                         rec.MoveNext()
                     Loop Until rec.EOF
                 End If
+                rec.Close()
                 ' This runs after the checks so that cbDefPost already holds the checked names to
                 ' select from.
                 cbDefPost.SelectedItem = s3GBCode.GetText("sName", "agDISPATCHTYPES", "SYSDISPATCHTYPES = " & recSTOCK.Fields("IPOSTTYPE").Value, myDad)
@@ -1133,7 +1137,7 @@ Public Class frmStockDetails
         Catch ex As Exception
             MsgBox("Error " + ex.ToString, MsgBoxStyle.Critical)
         Finally
-            MyRec2.Close()
+            If MyRec2.State <> ADODB.ObjectStateEnum.adStateClosed Then MyRec2.Close()
         End Try
         MyConn2.Close()
 
