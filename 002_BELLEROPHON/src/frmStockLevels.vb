@@ -101,7 +101,7 @@ Public Class frmStockLevels
 
             ' The transaction history is limited to the selected range by name. The name sits
             ' inside single quotes in the filter string.
-            GridView1.ActiveFilterString = "Range = '" & myRow("Range") & "'"
+            GridView1.ActiveFilterString = "Range = '" & myRow("Range").ToString.Replace("'", "''") & "'"
         Else
             GetRangeLevels(0)
         End If
@@ -298,7 +298,6 @@ Public Class frmStockLevels
             End If
 
             myRSlocation.Close()
-            myRSlevels.Close()
 
         Else
             txtLocationMax.Text = "0"
@@ -324,6 +323,7 @@ Public Class frmStockLevels
         End If
 
         myRSlevLoc.Close()
+        myRSlevels.Close()
 
         bNewInfo = False
 
@@ -427,7 +427,8 @@ Public Class frmStockLevels
                                     levelChange()
 
                                 Catch myerror As Exception
-
+                                    cMsgBoxOK("OK", "Error adding stock location.", "Error", True, True)
+                                    levelChange()
                                 End Try
                             End If
                         End If
@@ -438,6 +439,7 @@ Public Class frmStockLevels
 
                     If Not frmStock.bLoading Then Cursor.Current = System.Windows.Forms.Cursors.Arrow
                 End If
+                locID = 0
             Else
                 cMsgBoxOK("OK", "You must select a range before adding a new location.", "New Location Error", True, True)
             End If
@@ -518,6 +520,7 @@ Public Class frmStockLevels
 
 
             End If
+            locID = 0
         End If
     End Sub
     Private Sub btnColourRemLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemLoc.Click
@@ -546,7 +549,7 @@ Public Class frmStockLevels
 
                             ' The history filter uses the range name from the database, because
                             ' the grid row may have changed after the delete.
-                            GridView1.ActiveFilterString = "Range = '" & GetText("RRANGENAME", "S3RANGES", "SYSID = " & rangeID, myDad) & "'"
+                            GridView1.ActiveFilterString = "Range = '" & GetText("RRANGENAME", "S3RANGES", "SYSID = " & rangeID, myDad).Replace("'", "''") & "'"
                         Catch myerror As Exception
                             cMsgBoxOK("OK", "Error removing stock location.", "Error", True, True)
                         End Try
@@ -558,6 +561,7 @@ Public Class frmStockLevels
                     cMsgBoxOK("Ok", "You cannot Remove a Location until you have set the 'Level at Location' to 0.", "Remove Location", False, False)
                 End If
             Catch myerror As Exception
+                cMsgBoxOK("OK", "Error removing stock location.", "Error", True, True)
             End Try
         End If
     End Sub
@@ -592,7 +596,8 @@ Public Class frmStockLevels
                 ' so both boxes move together.
                 adjQTY = FixNullInt(txtCurrentLevel.Text) - FixNullInt(GetID("sCURRENT", "s3STOCKRANGELEVELS", "sStockID=" & frmStock.recordID & " AND sRANGEID=" & rangeID, myDad))
                 If txtCurrentLevel.Text <> "na" And txtLevAtLoc.Text <> "na" Then
-                    txtLevAtLoc.Text += adjQTY
+                    txtLevAtLoc.Text = FixNullInt(GetID("sNOATLOCATION", "s3STOCKLOCLEVEL", "SYSID=" & locLvlID, myDad)) + adjQTY
+                    levAtLoc = txtLevAtLoc.Text
                 End If
             End If
 
@@ -675,7 +680,7 @@ Public Class frmStockLevels
                 ' the next save logs only later changes.
                 GetRangeLevels(rangeID)
 
-                GridView1.ActiveFilterString = "Range = '" & GetText("RRANGENAME", "S3RANGES", "SYSID = " & rangeID, myDad) & "'"
+                GridView1.ActiveFilterString = "Range = '" & GetText("RRANGENAME", "S3RANGES", "SYSID = " & rangeID, myDad).Replace("'", "''") & "'"
 
             Catch ex As Exception
                 cMsgBoxOK("OK", "Error saving stock level changes", "Update Error", True, True)
@@ -691,7 +696,7 @@ Public Class frmStockLevels
         ' edited.
         Dim currLev As Integer = FixNullInt(GetID("sNOATLOCATION", "s3STOCKLOCLEVEL", "SYSID=" & locLvlID, myDad))
 
-        If bUpdate And Not txtLevAtLoc.Text = currLev Then
+        If bUpdate AndAlso txtLevAtLoc.Text <> "na" AndAlso Not txtLevAtLoc.Text = currLev Then
             ' Choosing "View Next Location" (2) puts the stored level and current back before the
             ' save runs. The save then writes back the stored figures and does not keep the edits.
             If cMsgBox("Save", "View Next Location", "Do you wish to save the changes you've made before viewing another location?", "Save level changes", False, False) = 2 Then
@@ -775,7 +780,7 @@ Public Class frmStockLevels
         Dim currLev As Integer = FixNullInt(GetID("sNOATLOCATION", "s3STOCKLOCLEVEL", "SYSID=" & locLvlID, myDad))
 
         ' Same save-or-discard choice as Next. Button 2 restores the stored values before saving.
-        If bUpdate And Not txtLevAtLoc.Text = currLev Then
+        If bUpdate AndAlso txtLevAtLoc.Text <> "na" AndAlso Not txtLevAtLoc.Text = currLev Then
             If cMsgBox("Save", "View Next Location", "Do you wish to save the changes you've made before viewing another location?", "Save level changes", False, False) = 2 Then
                 txtLevAtLoc.Text = currLev
                 txtCurrentLevel.Text = FixNullInt(GetID("sCURRENT", "s3STOCKRANGELEVELS", "sStockID=" & frmStock.recordID & " AND SRANGEID=" & rangeID, myDad))
@@ -916,12 +921,12 @@ Public Class frmStockLevels
             MsgBox(myerror.ToString)
         End Try
     End Sub
-    Private Sub txtRangeFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRangeFilter.KeyDown
+    Private Sub txtRangeFilter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRangeFilter.KeyUp
 
         grdViewLevels.ActiveFilterEnabled = True
-        ' KeyDown fires before the pressed key reaches the box, so the filter uses the text as it
-        ' was before this key. It matches the range name anywhere in the text.
-        grdViewLevels.ActiveFilterString = "[Range] LIKE '%" & txtRangeFilter.Text & "%'"
+        ' This runs on KeyUp, after the pressed key reaches the box, so the filter uses the text
+        ' including this key. It matches the range name anywhere in the text.
+        grdViewLevels.ActiveFilterString = "[Range] LIKE '%" & txtRangeFilter.Text.Replace("'", "''") & "%'"
 
     End Sub
 #Region "Help"
