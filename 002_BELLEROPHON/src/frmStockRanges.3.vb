@@ -354,7 +354,7 @@ Partial Public Class frmStockRanges
                     ' The filter tests whether any other row is still the default. If none is,
                     ' this row is kept as the default so the range always has one.
                     grdViewSuppliers.ActiveFilterString = "DEFAULT = TRUE"
-                    If grdViewSuppliers.RowCount = 0 Then
+                    If grdViewSuppliers.RowCount <= 1 Then
                         myROW("Default") = True
                         suppID = CInt(myROW("sSUPPID"))
                         suppRowID = CInt(myROW("SYSID"))
@@ -368,18 +368,20 @@ Partial Public Class frmStockRanges
 
 
                 'update table
-                myCMD.CommandText = mySQL
-                Try
-                    myCMD.ExecuteScalar()
-                    ' Marks the stock record as changed so the save prompt appears on the next
-                    ' range or supplier change.
-                    frmStock.updateMade()
-
+                If mySQL <> "" Then
                     myCMD.CommandText = mySQL
-                    myCMD.ExecuteScalar()
-                Catch ex As Exception
+                    Try
+                        myCMD.ExecuteScalar()
+                        ' Marks the stock record as changed so the save prompt appears on the next
+                        ' range or supplier change.
+                        frmStock.updateMade()
 
-                End Try
+                        myCMD.CommandText = mySQL
+                        myCMD.ExecuteScalar()
+                    Catch ex As Exception
+                        cMsgBoxOK("OK", "Error updating the default supplier.", "Error", True, True)
+                    End Try
+                End If
             End If
         End If
 
@@ -435,6 +437,8 @@ Partial Public Class frmStockRanges
             If frmStock.savePrompt("record") = True Then
                 frmStock.btnUpdate.PerformClick()
                 frmStock.updatePrompt(False, "ranges")
+            Else
+                frmStock.updatePrompt(False, "ranges")
             End If
             bUpdate = False
         End If
@@ -478,6 +482,7 @@ Partial Public Class frmStockRanges
             If currRecord.RecordCount > 0 Then
                 lTempTime = FixNullInt(currRecord.Fields("sLEADTIME").Value)
             End If
+            currRecord.Close()
 
 
             ' Shows 999 when the range has no supplier rows.
@@ -519,10 +524,10 @@ Partial Public Class frmStockRanges
         Return myValue
     End Function
 
-    Private Sub txtRangeSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRangeSearch.KeyDown
+    Private Sub txtRangeSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRangeSearch.KeyUp
         ' Doubling single quotes keeps an apostrophe in the search text from breaking the filter
-        ' string. KeyDown fires before the pressed key reaches Text, so the filter uses the text
-        ' typed up to the previous key.
+        ' string. KeyUp fires after the pressed key reaches Text, so the filter uses the text
+        ' typed so far, including the last key.
         grdViewRanges.ActiveFilterString = "[RANGE] like '%" & txtRangeSearch.Text.Replace("'", "''") & "%'"
     End Sub
 
