@@ -117,8 +117,8 @@ Partial Public Class frmStockRanges
         ' stay in points.
         canvas.PageUnit = GraphicsUnit.Millimeter
         canvas.PageScale = 1.0F
-        headingFont = New Font(New Font("Tahoma", 9.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte)), FontStyle.Bold)
-        headingFont2 = New Font(New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte)), FontStyle.Bold)
+        headingFont = New Font("Tahoma", 9.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+        headingFont2 = New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
         'Step 3: Create Barcode Image
         oBC.RefreshPrinterDPI()
         myImage = oBC.Picture
@@ -128,6 +128,8 @@ Partial Public Class frmStockRanges
         canvas.DrawString("SUP CODE: " & sBarcode, headingFont, System.Drawing.Brushes.Black, 2, 15)
         canvas.DrawString("SUP NAME: " & sName, headingFont, System.Drawing.Brushes.Black, 2, 20)
         canvas.DrawString("RANGE   : " & sRangeName, headingFont, System.Drawing.Brushes.Black, 2, 25)
+        headingFont.Dispose()
+        headingFont2.Dispose()
 
     End Sub
 
@@ -299,21 +301,24 @@ Partial Public Class frmStockRanges
                     If FixNullInt(myCMD.ExecuteScalar()) = 0 Then
                         sSQL = sSQL & "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES ("
                         sSQL = sSQL & GetNewSeed(myDad) & ",0," & frmStock.recordID & ", " & nRangeID & ", 0);"
-                    End If
 
-                    sSQL = sSQL & " INSERT INTO S3STOCKRANGELEVELS (SYSID, SSTOCKID, SRANGEID, SCURRENT, SALLOCATED, SMAX, SMIN, SONORDER, SUNALLOCATED) VALUES "
-                    sSQL = sSQL & " (" & GetNewSeed(myDad) & "," & frmStock.recordID & "," & nRangeID & ",0,0," & allocation & "," & available & ",0,0)"
+                        sSQL = sSQL & " INSERT INTO S3STOCKRANGELEVELS (SYSID, SSTOCKID, SRANGEID, SCURRENT, SALLOCATED, SMAX, SMIN, SONORDER, SUNALLOCATED) VALUES "
+                        sSQL = sSQL & " (" & GetNewSeed(myDad) & "," & frmStock.recordID & "," & nRangeID & ",0,0," & allocation & "," & available & ",0,0)"
+                    End If
                 Next
 
                 ' All inserts go to the database as one batch. If it throws, the error shows and
-                ' updateMade is not called, but the page is still refreshed.
-                myCMD.CommandText = sSQL
-                Try
-                    myCMD.ExecuteScalar()
-                    frmStock.updateMade()
-                Catch er
-                    cMsgBoxOK("OK", "Error adding new ranges.", "Error", True, True)
-                End Try
+                ' updateMade is not called, but the page is still refreshed. Ranges already on
+                ' the item add nothing.
+                If sSQL <> "" Then
+                    myCMD.CommandText = sSQL
+                    Try
+                        myCMD.ExecuteScalar()
+                        frmStock.updateMade()
+                    Catch er
+                        cMsgBoxOK("OK", "Error adding new ranges.", "Error", True, True)
+                    End Try
+                End If
 
                 updatePage(frmStock.recordID)
                 frmStock.upDateTab("levels", 0, True)
@@ -342,6 +347,7 @@ Partial Public Class frmStockRanges
 
             ' Suppliers are linked to the range on the focused row, not to the ticked ones.
             myROW = grdViewRanges.GetDataRow(grdViewRanges.FocusedRowHandle)
+            If myROW Is Nothing Then Exit Sub
 
             nRangeID = myROW.Item("RangeID")
             nRCID = myROW.Item("SYSID")
@@ -453,7 +459,7 @@ Partial Public Class frmStockRanges
                 If Val(txtMaxLimit.Text) < sum Then
                     errFound = True
                     msg = "The maximum limit you have entered is below the sum of the customer limits for this range, please reduce the customer limits before reducing the range maximum limit."
-                ElseIf Val(txtMaxLimit.Text) < txtMinLimit.Text Then
+                ElseIf Val(txtMaxLimit.Text) < Val(txtMinLimit.Text) Then
                     errFound = True
                     msg = "The maximum limit you have entered is below the minimum limit for this range, please reduce the minimum limit before reducing the range maximum limit."
                 End If
