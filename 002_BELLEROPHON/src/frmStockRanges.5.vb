@@ -25,9 +25,9 @@ Partial Public Class frmStockRanges
 
             Dim tranCount As Integer = 0
 
-            ' The list price is saved on its own first, and any failure here is ignored. strSQL
-            ' keeps this UPDATE so the batch built below runs it again together with the limit
-            ' statement.
+            ' The list price is saved on its own first. A failure here is reported only when no
+            ' supplier row is focused. strSQL keeps this UPDATE so the batch built below runs it
+            ' again together with the limit statement.
             strSQL = "UPDATE S3STOCKRANGECOSTING SET SLISTPRICE = ? WHERE SSTOCKID = " & currStockID & " AND SRANGEID = " & rangeID
             myCMD.CommandText = strSQL
             myCMD.Parameters.Clear()
@@ -35,6 +35,11 @@ Partial Public Class frmStockRanges
             Try
                 myCMD.ExecuteScalar()
             Catch ex As Exception
+                If grdViewSuppliers.FocusedRowHandle <= -1 Then
+                    myCMD.Parameters.Clear()
+                    cMsgBoxOK("OK", "Error updating ranges screen.", "Error", True, True)
+                    Exit Sub
+                End If
             End Try
             myCMD.Parameters.Clear()
 
@@ -205,6 +210,7 @@ Partial Public Class frmStockRanges
             Loop
         End If
 
+        RS.Close()
         Return myCol
     End Function
 
@@ -285,7 +291,7 @@ Partial Public Class frmStockRanges
             Dim strSQL As String = ""
             If grdViewCustLimits.RowCount > 0 Then
                 If cMsgBox("OK", "Cancel", "Please confirm that you wish to remove the ticked customer types from this range?", "Confirm Customer Type Removal", False, False) = vbOK Then
-                    For intFor = 0 To grdViewCustLimits.RowCount - 1
+                    For intFor = grdViewCustLimits.RowCount - 1 To 0 Step -1
                         myROW = grdViewCustLimits.GetDataRow(intFor)
                         ' Allocated customer types are never deleted. They are unticked and
                         ' reported instead.
