@@ -158,6 +158,9 @@ Partial Public Class frmStockRanges
                             s3GBCode.cMsgBoxOK("Ok", "The Product Code '" & Me.TextEdit1.Text & "' does not exist. Operation Aborted.", "Invalid Product Code", False, False)
                         End If
                     Catch objError
+                        If objOurRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset.Close()
+                        If objOurRecordset2.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset2.Close()
+                        If objOurRecordset3.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset3.Close()
                         s3GBCode.cMsgBoxOK("Ok", "There was an Error in Adding the Ranges from the Product.", "Error", False, False)
                     End Try
                     objOurRangeRecordset.Close()
