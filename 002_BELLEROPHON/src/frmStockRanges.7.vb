@@ -36,7 +36,12 @@ Partial Public Class frmStockRanges
                 If FixNullInt(myCMD.ExecuteScalar) > 0 Then
                     myCMD.CommandText = "SELECT SYSID FROM S3STOCKSUPPS WHERE SSTOCKID = " & frmStock.recordID & " AND SRANGEID = " & myROW.Item("RangeID") & " AND SDEFAULT = 'TRUE'"
                     sysID = FixNullInt(myCMD.ExecuteScalar)
-                    If sysID <> suppID Then
+                    myCMD.CommandText = "SELECT SSUPPID FROM S3STOCKSUPPS WHERE SYSID = ?"
+                    myCMD.Parameters.Clear()
+                    myCMD.Parameters.AddWithValue("@SYSID", sysID)
+                    Dim defSuppID As Integer = FixNullInt(myCMD.ExecuteScalar)
+                    myCMD.Parameters.Clear()
+                    If defSuppID <> suppID Then
                         ' An existing default is cleared before the new one is set, so the range
                         ' ends with one default.
                         If sysID > 0 Then
@@ -45,6 +50,8 @@ Partial Public Class frmStockRanges
                                 myCMD.ExecuteScalar()
                                 frmStock.updateMade()
                             Catch ex As Exception
+                                cMsgBoxOK("OK", "Error clearing the current default supplier.", "Error", True, True)
+                                Continue For
 
                             End Try
                         End If
@@ -54,6 +61,7 @@ Partial Public Class frmStockRanges
                             myCMD.ExecuteScalar()
                             frmStock.updateMade()
                         Catch ex As Exception
+                            cMsgBoxOK("OK", "Error setting the default supplier.", "Error", True, True)
 
                         End Try
                     End If
@@ -89,9 +97,9 @@ Partial Public Class frmStockRanges
                 For i = 0 To grdViewRanges.RowCount - 1
                     myROW = grdViewRanges.GetDataRow(i)
                     ' The statements are joined with ";" and sent as one batch, so the copy fails
-                    ' or succeeds as a single call. The Double is written as its string form, for
+                    ' or succeeds as a single call. The Double is written in invariant form, for
                     ' example 12.5 becomes "12.5".
-                    queryString &= "UPDATE s3STOCKRANGECOSTING SET SLISTPRICE  = " & listPrice & " WHERE SSTOCKID = " & frmStock.recordID & " AND SRANGEID = " & myROW.Item("RangeID") & ";"
+                    queryString &= "UPDATE s3STOCKRANGECOSTING SET SLISTPRICE  = " & listPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE SSTOCKID = " & frmStock.recordID & " AND SRANGEID = " & myROW.Item("RangeID") & ";"
                 Next
                 ' The filter is cleared before the batch runs, so the grid is back to normal even
                 ' if the update fails.
@@ -397,13 +405,15 @@ Partial Public Class frmStockRanges
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            rsLoc.Close()
         End Try
         Return 1
     End Function
 
     Private Sub btnFindRange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindRange.Click
         ' The search text is matched anywhere in the range name.
-        grdViewRanges.ActiveFilterString = "[RANGE] like '%" & txtRangeSearch.Text & "%'"
+        grdViewRanges.ActiveFilterString = "[RANGE] like '%" & txtRangeSearch.Text.Replace("'", "''") & "%'"
     End Sub
 
     Private Sub btnEditSuppInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditSuppInfo.Click
