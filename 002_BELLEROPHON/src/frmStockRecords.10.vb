@@ -9,8 +9,11 @@ Partial Public Class frmStockRecords
 
         R.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         ' Any failure here, such as no matching row or an unreadable field, is swallowed and the
-        ' labels keep their previous values. An error from R.Open above is not caught.
+        ' labels are left blank rather than showing the previous item. An error from R.Open above is not caught.
         Try
+            lProductCode.Text = ""
+            lShortDesc.Text = ""
+            lShortDescBOM.Text = ""
             R.MoveFirst()
             iCode = R.Fields("sOURCODE").Value
             lProductCode.Text = iCode
