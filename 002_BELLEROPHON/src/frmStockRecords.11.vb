@@ -130,7 +130,7 @@ Partial Public Class frmStockRecords
             Me.lStockType.Text = ""
             Me.lStockType.Text = getStockType(rsMain.Fields("sSTOCKTYPE").Value)
             Me.lTYPECODE.Text = rsMain.Fields("sSTOCKTYPE").Value.ToString
-            If rsMain.Fields("sINGUIDE").Value = True Then
+            If s3GBCode.FixNullBool(rsMain.Fields("sINGUIDE").Value) = True Then
                 Me.cAvail.Checked = True
             Else
                 Me.cAvail.Checked = False
@@ -386,6 +386,7 @@ Partial Public Class frmStockRecords
                 rsMain.Close()
 
             Catch ex As Exception
+                If rsMain.State = ADODB.ObjectStateEnum.adStateOpen Then rsMain.Close()
 
             End Try
 
@@ -432,10 +433,12 @@ Partial Public Class frmStockRecords
                         ' the mean of those minimums becomes the cost price. For example, rows (5,
                         ' 6) and (7, 4) add 5 and 4, so the cost is 9 / 2 = 4.50. When the two are
                         ' equal, the commercial value is taken, which is the same amount.
-                        If rsMain.Fields("sRETAILCOST").Value < rsMain.Fields("sCOMMCOST").Value Then
-                            lTOTRETAIL = lTOTRETAIL + rsMain.Fields("sRETAILCOST").Value
+                        Dim dRetail As Double = If(IsDBNull(rsMain.Fields("sRETAILCOST").Value), 0.0, rsMain.Fields("sRETAILCOST").Value)
+                        Dim dComm As Double = If(IsDBNull(rsMain.Fields("sCOMMCOST").Value), 0.0, rsMain.Fields("sCOMMCOST").Value)
+                        If dRetail < dComm Then
+                            lTOTRETAIL = lTOTRETAIL + dRetail
                         Else
-                            lTOTRETAIL = lTOTRETAIL + rsMain.Fields("sCOMMCOST").Value
+                            lTOTRETAIL = lTOTRETAIL + dComm
                         End If
                         rsMain.MoveNext()
                     End While
