@@ -80,9 +80,14 @@ Partial Public Class frmStockRecords
     ''' <summary>
     ''' Rebuilds the BOM tree beneath the node keyed "K" plus nodeno. Keys carry the depth, not the
     ''' part, so every node added at depth n+1 shares the key "K" &amp; (n+1), and each parent is
-    ''' looked up by that depth key. A part is recursed into when it has more than one BOM line, or
-    ''' when its first sub-part does.
+    ''' the last node found with that depth key. A part is recursed into when it has sub-parts,
+    ''' unless its only listed sub-part is itself.
     ''' </summary>
+    Private Function LastBomNode(ByVal key As String) As TreeNode
+        Dim found As TreeNode() = tvBom.Nodes.Find(key, True)
+        Return found(found.Length - 1)
+    End Function
+
     Private Sub UpdateTVBom(ByVal RecNo As Long, ByVal nodeno As Integer)
         Dim myListView As ListView
         Dim myListView1 As ListView
@@ -97,7 +102,7 @@ Partial Public Class frmStockRecords
                 ' the GetJustMyParts row. Column 0 holds the part's stock id.
                 nodetext = myListView.Items(i).SubItems(1).Text & " x " & GetCodeAndDescription(CLng(myListView.Items(i).SubItems(0).Text)) & " - " & myListView.Items(i).SubItems(2).Text
                 myKey = "K" & (nodeno + 1).ToString
-                tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(myKey, nodetext)
+                LastBomNode("K" & nodeno.ToString).Nodes.Add(myKey, nodetext)
 
                 UpdateTVBom(CLng(myListView.Items(i).SubItems(0).Text), nodeno + 1)
             Else
@@ -108,14 +113,14 @@ Partial Public Class frmStockRecords
                 ' up beneath it.
                 If myListView1.Items.Count < 1 Then
                     nodetext = myListView.Items(i).SubItems(1).Text & " x " & GetCodeAndDescription(CLng(myListView.Items(i).SubItems(0).Text)) & " - " & myListView.Items(i).SubItems(2).Text
-                    tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(nodetext)
+                    LastBomNode("K" & nodeno.ToString).Nodes.Add(nodetext)
 
                 Else
                     If PartCount(CLng(myListView1.Items(0).SubItems(0).Text)) > 1 Then
                         nodetext = myListView.Items(i).SubItems(1).Text & " x " & GetCodeAndDescription(CLng(myListView.Items(i).SubItems(0).Text)) & " - " & myListView.Items(i).SubItems(2).Text
                         myKey = "K" & (nodeno + 1).ToString
 
-                        tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(myKey, nodetext)
+                        LastBomNode("K" & nodeno.ToString).Nodes.Add(myKey, nodetext)
 
 
                         UpdateTVBom(CLng(myListView.Items(i).SubItems(0).Text), nodeno + 1)
@@ -124,13 +129,14 @@ Partial Public Class frmStockRecords
                         ' it is never recursed into.
                         If myListView.Items(i).SubItems(0).Text = myListView1.Items(0).SubItems(0).Text Then
                             nodetext = myListView.Items(i).SubItems(1).Text & " x " & GetCodeAndDescription(CLng(myListView1.Items(0).SubItems(0).Text)) & " - " & myListView.Items(i).SubItems(2).Text
-                            tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(nodetext)
+                            LastBomNode("K" & nodeno.ToString).Nodes.Add(nodetext)
                         Else
                             nodetext = myListView.Items(i).SubItems(1).Text & " x " & GetCodeAndDescription(CLng(myListView.Items(i).SubItems(0).Text)) & " - " & myListView.Items(i).SubItems(2).Text
                             myKey = "K" & (nodeno + 1).ToString
 
-                            tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(myKey, nodetext)
+                            LastBomNode("K" & nodeno.ToString).Nodes.Add(myKey, nodetext)
 
+                            UpdateTVBom(CLng(myListView.Items(i).SubItems(0).Text), nodeno + 1)
                         End If
                     End If
                 End If
@@ -204,6 +210,7 @@ Partial Public Class frmStockRecords
                 myRS1.Close()
             Loop
         Catch ex As Exception
+            If (myRS1.State And ObjectStateEnum.adStateOpen) <> 0 Then myRS1.Close()
         End Try
         myRS.Close()
         tvBom.Nodes.Clear()
@@ -266,6 +273,7 @@ Partial Public Class frmStockRecords
                 myRS1.Close()
             Loop
         Catch ex As Exception
+            If (myRS1.State And ObjectStateEnum.adStateOpen) <> 0 Then myRS1.Close()
         End Try
         myRS.Close()
 
