@@ -269,7 +269,7 @@ Partial Public Class frmStockRecords
     ''' Shows the item's stored picture, or the no-image label when the column is null.
     ''' </summary>
     Private Sub GetItemImage(ByVal myID As Long)
-        Dim fs As System.IO.FileStream
+        Dim fs As System.IO.FileStream = Nothing
         Dim objStream As New ADODB.Stream
         Dim objImage As Image
         Dim tmpRST As New ADODB.Recordset
@@ -307,6 +307,7 @@ Partial Public Class frmStockRecords
             End If
 
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
             cMsgBoxOK("Ok", "There was an Error Retrieving the Image for the Item.", "Error", False, False)
         End Try
 
@@ -469,7 +470,7 @@ Partial Public Class frmStockRecords
             rsMaster.Close()
 
         Catch ex As Exception
-
+            If rsMaster.State = ADODB.ObjectStateEnum.adStateOpen Then rsMaster.Close()
         End Try
 
         ' Runs whether or not the flags loaded.
