@@ -18,6 +18,8 @@ Partial Public Class frmStockRecords
             UpdateTabs(iStockSYSCODE)
             adRecordset.Close()
             edgechecks()
+        Else
+            adRecordset.Close()
         End If
 
 
@@ -104,6 +106,7 @@ Partial Public Class frmStockRecords
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            adRecordset.Close()
         End If
         edgechecks()
     End Sub
@@ -170,6 +173,7 @@ Partial Public Class frmStockRecords
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            adRecordset.Close()
         End If
         edgechecks()
 
@@ -190,6 +194,8 @@ Partial Public Class frmStockRecords
             adRecordset.MoveFirst()
             iStockSYSCODE = adRecordset.Fields("sSTOCKID").Value
             UpdateTabs(iStockSYSCODE)
+            adRecordset.Close()
+        Else
             adRecordset.Close()
         End If
     End Sub
@@ -244,7 +250,7 @@ Partial Public Class frmStockRecords
         Loop
         iLoop = iLoop + 1
 
-        Do While iLoop < sCode.Length + 1 And Mid(sCode, iLoop, 1) <> ":"
+        Do While iLoop < sCode.Length + 1
             sReturnCode = sReturnCode & Mid(sCode, iLoop, 1)
             iLoop = iLoop + 1
         Loop
@@ -373,8 +379,8 @@ Partial Public Class frmStockRecords
                 lvSupps.Items.AddRange(New ListViewItem() {SuppListItem})
                 adRecordset.MoveNext()
             Loop
-            lblDefSupCount.Text = iCount
         End If
+        lblDefSupCount.Text = iCount
 
         adRecordset.Close()
 
@@ -454,6 +460,7 @@ Partial Public Class frmStockRecords
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            adRecordset.Close()
         End If
     End Sub
 #End Region
