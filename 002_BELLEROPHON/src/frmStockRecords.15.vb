@@ -237,7 +237,9 @@ Partial Public Class frmStockRecords
                     UpdateRangeCurrentLevel()
 
             End Select
-        Catch
+        Catch ex As Exception
+            lUpdateLabel.Text = S
+            s3GBCode.cMsgBoxOK("Ok", ex.Message, "Update Error", False, False)
         End Try
         EditBox.Visible = False
     End Sub
