@@ -134,14 +134,15 @@ Partial Public Class frmStockRecords
             sSQL = "SELECT SUM(sNOATLOCATION) AS CURRLEVEL FROM s3STOCKLOCLEVEL WHERE (sSTOCKID =" & iStockSYSCODE.ToString & ") AND (sCOLOURID = " & lvColours.SelectedItems(0).SubItems(1).Text & ")"
             pRs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
             If pRs.RecordCount > 0 Then
-                lNewLevel = CInt(pRs.Fields("CURRLEVEL").Value)
+                lNewLevel = CInt(FixNullInt(pRs.Fields("CURRLEVEL").Value))
                 UpdateData("s3STOCKLEVELS", "sCURRENT", "sSTOCKID=" & iStockSYSCODE.ToString & " AND sCOLOURID=" & lvColours.SelectedItems(0).SubItems(1).Text, CStr(lNewLevel))
                 lcCurr.Text = CStr(lNewLevel)
                 lcAvail.Text = CStr(lNewLevel - CDbl(lcAllo.Text))
             End If
-            pRs.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Re-Calculating the New Current Stock Level.", "Error", False, False)
+        Finally
+            If pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
         End Try
     End Sub
     Private Sub UpdateRangeCurrentLevel()
@@ -154,7 +155,7 @@ Partial Public Class frmStockRecords
             pRs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
             If pRs.RecordCount > 0 Then
                 lNewLevel = CInt(FixNullInt(pRs.Fields("CURRLEVEL").Value))
-                If lNewLevel > 0 Then
+                If lNewLevel >= 0 Then
                     CheckAndUpdate("sCURRENT", lvRangeLevels.SelectedItems(0).SubItems(2).Text.ToString, iStockSYSCODE.ToString, CStr(lNewLevel))
 
                     lrCur.Text = CStr(lNewLevel)
@@ -163,9 +164,10 @@ Partial Public Class frmStockRecords
                 End If
 
             End If
-            pRs.Close()
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error Re-Calculating the New Current Stock Level.", "Error", False, False)
+        Finally
+            If pRs.State <> ObjectStateEnum.adStateClosed Then pRs.Close()
         End Try
     End Sub
     Private Function ReturnOne(ByVal sTable As String, ByVal sFIELD As String, ByVal sWhere As String) As VariantType
@@ -383,7 +385,7 @@ Partial Public Class frmStockRecords
 
         ppp.Open(nn, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
 
-        ppp.MoveFirst()
+        If Not ppp.EOF Then ppp.MoveFirst()
 
 
         If nodo = False Then
@@ -418,6 +420,9 @@ Partial Public Class frmStockRecords
             End If
             ppp.MoveNext()
         Loop
+        ppp.Close()
+        myCmd.Dispose()
+        myCmn.Dispose()
 
     End Sub
 
