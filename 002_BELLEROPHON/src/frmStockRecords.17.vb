@@ -19,9 +19,8 @@ Partial Public Class frmStockRecords
             Dim sSql As String = "SELECT * FROM s3STOCKMASTER"
 
             myRecordset.Open(sSql, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
-            ' MoveFirst needs at least one row; on an empty s3STOCKMASTER, ADO raises an error
-            ' here.
-            myRecordset.MoveFirst()
+            ' MoveFirst needs at least one row, so it is skipped on an empty s3STOCKMASTER.
+            If Not myRecordset.EOF Then myRecordset.MoveFirst()
 
             'Set Progress Bar Settings
             ProgressBar1.Minimum = 0
@@ -39,6 +38,7 @@ Partial Public Class frmStockRecords
 
                 myRecordset.MoveNext()
             End While
+            myRecordset.Close()
         End If
     End Sub
 
@@ -314,6 +314,7 @@ Partial Public Class frmStockRecords
         btAddSubFromCode.Enabled = False
         btCopySubFromProduct.Enabled = False
         btRemoveSelSub.Enabled = False
+        bBOMCodeSearch.Enabled = False
 
         btUpdate.Enabled = False
 
