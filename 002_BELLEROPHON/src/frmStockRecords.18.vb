@@ -99,6 +99,7 @@ Partial Public Class frmStockRecords
 
 
             Catch ex As Exception
+                If sRs IsNot Nothing AndAlso sRs.State <> ADODB.ObjectStateEnum.adStateClosed Then sRs.Close()
                 cMsgBoxOK("Ok", "There was an Error Adding the selected Ranges.", "Error", False, False)
             End Try
         End If
@@ -311,6 +312,9 @@ Partial Public Class frmStockRecords
                     End If
 
                 Catch ex As Exception
+                    If sSs.State <> ADODB.ObjectStateEnum.adStateClosed Then sSs.Close()
+                    If sTs.State <> ADODB.ObjectStateEnum.adStateClosed Then sTs.Close()
+                    If sQs.State <> ADODB.ObjectStateEnum.adStateClosed Then sQs.Close()
                     cMsgBoxOK("Ok", "There was an Error in Adding the Ranges from the Product.", "Error", False, False)
                 End Try
 
@@ -333,11 +337,15 @@ Partial Public Class frmStockRecords
                 lvRanges.Items(iKvax).SubItems(1).Text = Val(Mid(lRetCost.Text, 2, lRetCost.Text.Length - 1)).ToString
             Next
             Dim myCosts As New System.Data.OleDb.OleDbCommand
+            Dim myCostTrans As OleDbTransaction = myDad.myOleConnection.BeginTransaction()
+            Dim bCostFailed As Boolean = False
             myCosts.CommandText = "DELETE FROM s3STOCKRANGECOSTING WHERE sSTOCKID=" & iStockSYSCODE.ToString
             myCosts.Connection = myDad.myOleConnection
+            myCosts.Transaction = myCostTrans
             Try
                 myCosts.ExecuteScalar()
             Catch ex As Exception
+                bCostFailed = True
                 cMsgBox("Ok", "Cancel", ex.ToString, "Problem in delete X12364456386", False, False)
             End Try
 
@@ -345,17 +353,23 @@ Partial Public Class frmStockRecords
 
             Dim myRecost As New System.Data.OleDb.OleDbCommand
             For iKvax = 0 To lvRanges.Items.Count - 1
-
-                myRecost.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(iKvax).SubItems(3).Text & "," & lvRanges.Items(iKvax).SubItems(1).Text & "," & lvRanges.Items(iKvax).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(iKvax).SubItems(5).Text & ",'" & Format(CDate(lvRanges.Items(iKvax).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(iKvax).SubItems(7).Text & "," & lvRanges.Items(iKvax).SubItems(4).Text & ")"
-                myRecost.Connection = myDad.myOleConnection
-
                 Try
+                myRecost.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(iKvax).SubItems(3).Text & "," & lvRanges.Items(iKvax).SubItems(1).Text & "," & lvRanges.Items(iKvax).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(iKvax).SubItems(4).Text & ",'" & Format(CDate(lvRanges.Items(iKvax).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(iKvax).SubItems(7).Text & "," & lvRanges.Items(iKvax).SubItems(5).Text & ")"
+                myRecost.Connection = myDad.myOleConnection
+                myRecost.Transaction = myCostTrans
+
                     myRecost.ExecuteScalar()
                 Catch ex As Exception
+                    bCostFailed = True
                     cMsgBox("Ok", "Cancel", ex.ToString, "Problem in delete X1254635386", False, False)
                 End Try
 
             Next
+            If bCostFailed Then
+                myCostTrans.Rollback()
+            Else
+                myCostTrans.Commit()
+            End If
             myCosts.Dispose()
             UpdateRANGES(iStockSYSCODE)
             Cursor.Current = Cursors.Default
@@ -368,7 +382,7 @@ Partial Public Class frmStockRecords
             If cMsgBox("Yes", "No", "Are yo Sure you want to Copy this Price?", "Confirm Price Copy", False, False) = 1 Then
                 Cursor.Current = Cursors.WaitCursor
                 Dim myPrices As New System.Data.OleDb.OleDbCommand
-                myPrices.CommandText = "UPDATE s3STOCKRANGECOSTING SET sLISTPRICE=" & CDbl(lLpInR.Text).ToString & " WHERE sSTOCKID=" & iStockSYSCODE.ToString
+                myPrices.CommandText = "UPDATE s3STOCKRANGECOSTING SET sLISTPRICE=" & CDbl(lLpInR.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE sSTOCKID=" & iStockSYSCODE.ToString
                 myPrices.Connection = myDad.myOleConnection
                 myPrices.ExecuteScalar()
                 myPrices.Dispose()
