@@ -49,7 +49,7 @@ Partial Public Class frmStockRecords
                     Else
                         chgAmount = System.Math.Round(chgAmount, 2)
                     End If
-                    myStr = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & chgAmount & " WHERE  SYSID=" & rs.Fields("SYSID").Value.ToString
+                    myStr = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & chgAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE  SYSID=" & rs.Fields("SYSID").Value.ToString
                     chgLeadExec.Connection = myDad.myOleConnection
                     chgLeadExec.CommandText = myStr
                     Try
@@ -99,7 +99,7 @@ Partial Public Class frmStockRecords
                     Else
                         valToAdd = Convert.ToDouble(NumericUpDown1.Value)
                     End If
-                    myStr = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & valToAdd.ToString & " WHERE  SYSID=" & rs.Fields("SYSID").Value.ToString
+                    myStr = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & valToAdd.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE  SYSID=" & rs.Fields("SYSID").Value.ToString
                     chgLeadExec.Connection = myDad.myOleConnection
                     chgLeadExec.CommandText = myStr
                     Try
@@ -295,6 +295,7 @@ Partial Public Class frmStockRecords
         Try
             insertNewItem.ExecuteScalar()
         Catch ex As System.Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -337,6 +338,7 @@ Partial Public Class frmStockRecords
                     insertNewItem.ExecuteScalar()
                     AddLevels(MainCode, NewID)
                 Catch ex As System.Exception
+                    MsgBox(ex.ToString)
                 End Try
                 rs.MoveNext()
             End While
@@ -397,6 +399,7 @@ Partial Public Class frmStockRecords
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        rs.Close()
         Return 1
     End Function
 
