@@ -79,11 +79,12 @@ Partial Public Class frmStockRecords
 
         cADDGroup.Connection = myDad.myOleConnection
         cADDGroup.CommandText = strSQLGroup
-        ' A failed insert is only shown in a message box; the new seed is still returned.
+        ' A failed insert is only shown in a message box, and 0 is returned.
         Try
             cADDGroup.ExecuteScalar()
         Catch myerror As Exception
             MsgBox(myerror.ToString, MsgBoxStyle.OkOnly, Nothing)
+            Return 0
 
 
         End Try
@@ -228,6 +229,8 @@ Partial Public Class frmStockRecords
                 Catch
 
                     cMsgBoxOK("Ok", "A '" & tbAddCode.Text & "' has no BOM.", "No BOM Found", False, False)
+                Finally
+                    rsData.Close()
                 End Try
 
             Else
@@ -326,7 +329,8 @@ Partial Public Class frmStockRecords
 
                         Me.lbSearchResults.Items.Clear()
                         lbSearchBACK.Items.Clear()
-
+                        iCount = 0
+                        If rsItem.State <> ADODB.ObjectStateEnum.adStateClosed Then rsItem.Close()
                     End Try
                     rsS.MoveNext()
                 Loop
@@ -424,6 +428,7 @@ Partial Public Class frmStockRecords
         Catch myerror2 As Exception
 
         End Try
+        rs.Close()
         Barcode1.RefreshPrinterDPI()
         Dim img As System.Drawing.Imaging.Metafile = Barcode1.Picture
 
@@ -442,6 +447,8 @@ Partial Public Class frmStockRecords
         g.DrawString("Y: " & strY, f, Brushes.Black, 17, 25)
         g.DrawString("Z: " & strZ, f, Brushes.Black, 32, 25)
         g.DrawString("Handing: " & strHAND, f, Brushes.Black, 2, 30)
+        f.Dispose()
+        f2.Dispose()
 
     End Sub
 
