@@ -19,9 +19,9 @@ Partial Public Class frmStockRecords
         dlg.InitialDirectory = "c:\"
         If dlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Or dlg.FileName <> "" Then
             If cMsgBox("Yes", "No", "Are you sure you want to Add the Image to this Item?", "Confirm Adding Image", False, False) = 1 Then
+                Dim adostream As ADODB.Stream = Nothing
+                Dim myRecordSet As New Recordset
                 Try
-                    Dim adostream As ADODB.Stream
-                    Dim myRecordSet As New Recordset
                     Dim strSQL As String = "SELECT * FROM s3STOCKSTRUCTURE WHERE sSTOCKID=" & iStockSYSCODE.ToString
                     ' A keyset cursor with optimistic locking is used so the recordset can be
                     ' edited and then saved with Update.
@@ -37,6 +37,7 @@ Partial Public Class frmStockRecords
                     myRecordSet.Fields("sIMAGE").Value = adostream.Read
                     myRecordSet.Update()
                     myRecordSet.Close()
+                    adostream.Close()
                     adostream = Nothing
 
                     ' The picture is reloaded from the database so the screen shows what was
@@ -45,6 +46,14 @@ Partial Public Class frmStockRecords
                     cMsgBoxOK("Ok", "The Image was Added to the Item.", "Success", False, False)
                 Catch ex As Exception
                     cMsgBoxOK("Ok", "There was an Error Adding the Image File.", "Error", False, False)
+                Finally
+                    If myRecordSet.State <> ObjectStateEnum.adStateClosed Then
+                        If myRecordSet.EditMode <> EditModeEnum.adEditNone Then myRecordSet.CancelUpdate()
+                        myRecordSet.Close()
+                    End If
+                    If adostream IsNot Nothing Then
+                        If adostream.State <> ObjectStateEnum.adStateClosed Then adostream.Close()
+                    End If
                 End Try
             End If
         End If
@@ -162,6 +171,7 @@ Partial Public Class frmStockRecords
         If myRecordSet.RecordCount > 0 Then
             iLowestLeadTime = FixNullInt(myRecordSet.Fields("sLEADTIME").Value)
         End If
+        myRecordSet.Close()
         bUnlockedRecord = False
         ' SaveChanges is cleared for the duration of UpdateData and put back afterwards, so its
         ' value after this method matches its value before.
@@ -364,7 +374,7 @@ Partial Public Class frmStockRecords
                 End If
             Next
 
-            If iSuppSelect > -1 Then
+            If iSuppSelect > -1 AndAlso lvRanges.SelectedItems.Count > 0 Then
                 ' A supplier may be tagged only once per stock item and range. SubItems(4) of the
                 ' selected range is the range ID, not the costing ID in SubItems(3).
                 If GetID("SYSID", "s3STOCKSUPPS", "sSUPPID=" & oList.Items(iSuppSelect).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID=" & lvRanges.SelectedItems(0).SubItems(4).Text, myDad) = 0 Then
