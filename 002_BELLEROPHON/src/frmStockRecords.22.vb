@@ -113,11 +113,14 @@ Partial Public Class frmStockRecords
                     myInsertQuery.Connection = myDad.myOleConnection
                     myInsertQuery.CommandText = sSQL
                     Try
-                        ' A failed insert is only shown in a message box. The steps below still
-                        ' run with the new number.
+                        ' A failed insert is shown in a message box and the steps below are
+                        ' skipped.
                         myInsertQuery.ExecuteScalar()
                     Catch myException As System.Exception
                         MsgBox(myException.ToString)
+                        sender.enabled = True
+                        Cursor.Current = Cursors.Default
+                        Exit Sub
                     End Try
                     iStockSYSCODE = sNewNumber
                     Me.UpdateTabs(sNewNumber)
@@ -225,6 +228,8 @@ Partial Public Class frmStockRecords
                     myInsertQuery.ExecuteScalar()
                 Catch myException As System.Exception
                     MsgBox(myException.ToString)
+                    myRec.MoveNext()
+                    Continue While
                 End Try
 
                 'insert routing information
@@ -302,15 +307,16 @@ Partial Public Class frmStockRecords
         sImagePath = sImagePath + imagePath + GetDATA("sDATAFILE", "SELECT * FROM s3PROGRAMLINKS WHERE sPROGRAMNAME='DRAWIMG'")
 
         ' Load image and write to database
+        Dim rsTemp As New Recordset
+        Dim bstream As Stream = Nothing
         Try
             ' Any failure here, including a missing file or a non-numeric sStockID, is swallowed
             ' and leaves the stored image unchanged.
-            Dim rsTemp As New Recordset
             Dim strSQL As String = "SELECT * FROM s3STOCKSTRUCTURE WHERE sSTOCKID=" & CLng(sStockID).ToString()
             ' The optimistic lock is what allows rsTemp.Update() below. Only the first matching
             ' structure row receives the image.
             rsTemp.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-            Dim bstream As New Stream
+            bstream = New Stream
             ' The stream type must be binary before Open and LoadFromFile, so that Read returns a
             ' byte array for sIMAGE.
             bstream.Type = StreamTypeEnum.adTypeBinary
@@ -319,9 +325,13 @@ Partial Public Class frmStockRecords
             rsTemp.Fields("sIMAGE").Value = bstream.Read
             rsTemp.Update()
             rsTemp.Close()
+            bstream.Close()
             bstream = Nothing
         Catch ex As Exception
 
+        Finally
+            If bstream IsNot Nothing AndAlso bstream.State = ObjectStateEnum.adStateOpen Then bstream.Close()
+            If rsTemp.State = ObjectStateEnum.adStateOpen Then rsTemp.Close()
         End Try
     End Sub
 
