@@ -22,8 +22,8 @@ Partial Public Class frmStockRecords
 
         Dim sDATE, sTIME As String
         sDATE = Format(Now, "MM/dd/yyyy")
-        ' "hh" is a 12-hour hour with no AM/PM, so 14:05:09 is stored as 02:05:09.
-        sTIME = Format(Now, "hh:mm:ss")
+        ' "HH" is a 24-hour hour, so 14:05:09 is stored as 14:05:09.
+        sTIME = Format(Now, "HH:mm:ss")
 
         'COMMAND-------------------------------
         Dim MyCommand As New OleDbCommand
@@ -58,7 +58,7 @@ Partial Public Class frmStockRecords
         ' every imported part.
         bPublish = False
         Try
-            bPublish = GetBool("bVAL", "s3ZCONST", "NAME='DRAW_POWER_PUBLISH", myDad)
+            bPublish = GetBool("bVAL", "s3ZCONST", "NAME='DRAW_POWER_PUBLISH'", myDad)
         Catch ex As Exception
             cMsgBoxOK("OK", "There was an error retrieving the stock description", "Error", False, False)
         End Try
@@ -132,10 +132,12 @@ Partial Public Class frmStockRecords
         rCommand.Connection = myDad.myOleConnection
         rCommand.CommandText = lOCUR
         Try
-            ' A failed insert shows the full exception, and the import still goes on to the parts.
+            ' A failed insert shows the full exception and ends the import before the parts.
             rCommand.ExecuteScalar()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            Exit Sub
         End Try
 
 
@@ -173,7 +175,7 @@ Partial Public Class frmStockRecords
         Catch ExcepOleDb As Exception
             MsgBox("Error " & ExcepOleDb.ToString, MsgBoxStyle.Critical)
         Finally
-            oleDpcnRec.Close()
+            If oleDpcnRec.State <> ObjectStateEnum.adStateClosed Then oleDpcnRec.Close()
         End Try
 
         oleDpCN.Close()
