@@ -50,6 +50,7 @@ Partial Public Class frmStockRecords
                         ProcessStockColList.MoveNext()
                     Loop
                 End If
+                ProcessStockColList.Close()
                 If dFound = False Then
                     If s3GBCode.cMsgBox("Yes", "No", "Add this New Location for the Item?", "Confirm New Location", False, False) = 1 Then
                         Dim m_NewSeed As Long = s3GBCode.GetNewSeed(myDad)
@@ -218,7 +219,7 @@ Partial Public Class frmStockRecords
                             Try
                                 totalCost = totalCost + partCostTask.ExecuteScalar
                             Catch myE As Exception
-
+                                Throw
                             End Try
                         End If
 
@@ -241,7 +242,7 @@ Partial Public Class frmStockRecords
                             Try
                                 totalCost = totalCost + BoughtCostTask.ExecuteScalar
                             Catch myE As Exception
-
+                                Throw
                             End Try
                         End If
                     End If
@@ -278,6 +279,8 @@ Partial Public Class frmStockRecords
             If showError = True Then
                 s3GBCode.cMsgBoxOK("OK", oE.ToString, "Error on Cost update", True, True)
             End If
+        Finally
+            If StockItem.State = ADODB.ObjectStateEnum.adStateOpen Then StockItem.Close()
         End Try
     End Sub
 
@@ -331,6 +334,8 @@ Partial Public Class frmStockRecords
                     s3GBCode.cMsgBoxOK("OK", "Success", "Cost Update", False, True)
                 Catch myE As Exception
                     s3GBCode.cMsgBoxOK("OK", myE.ToString, "Error on Batch Cost update", True, True)
+                Finally
+                    If stockItemSet.State = ADODB.ObjectStateEnum.adStateOpen Then stockItemSet.Close()
                 End Try
             End If
         Else
@@ -366,6 +371,8 @@ Partial Public Class frmStockRecords
                         s3GBCode.cMsgBoxOK("OK", "Success", "Cost Update", False, True)
                     Catch myE As Exception
                         s3GBCode.cMsgBoxOK("OK", myE.ToString, "Error on Batch Cost update", True, True)
+                    Finally
+                        If stockItemSet.State = ADODB.ObjectStateEnum.adStateOpen Then stockItemSet.Close()
                     End Try
                 End If
             End If
@@ -408,6 +415,7 @@ Partial Public Class frmStockRecords
                         ProcessStockColList.MoveNext()
                     Loop
                 End If
+                ProcessStockColList.Close()
                 If dFound = False Then
                     If s3GBCode.cMsgBox("Yes", "No", "Add this New Location for the Item?", "Confirm New Location", False, False) = 1 Then
                         Dim m_NewSeed As Long = s3GBCode.GetNewSeed(myDad)
