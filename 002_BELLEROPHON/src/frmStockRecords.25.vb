@@ -14,7 +14,7 @@ Partial Public Class frmStockRecords
     ''' </summary>
     Private Sub btNextRLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNextRLoc.Click
         'check if next icon is visible is yes then build the locations
-        If lrLocN.Text < lrLocTot.Text And lrLocTot.Text <> "" Then
+        If Val(lrLocN.Text) < Val(lrLocTot.Text) And lrLocTot.Text <> "" Then
 
             Dim strSQL As String
             strSQL = ""
@@ -96,8 +96,8 @@ Partial Public Class frmStockRecords
             Me.iStockSYSCODE = RS.Fields("SYSID").Value
             Me.UpdateTabs(Me.iStockSYSCODE)
 
-            RS.Close()
         End If
+        RS.Close()
         ' This runs even when no row matched. In that case the current product is unchanged and
         ' Back then points at itself.
         Me.iBackStockSYSCODE = lCurCode
@@ -116,6 +116,7 @@ Partial Public Class frmStockRecords
     End Sub
 
     Private Sub btGetParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGetParts.Click
+        Dim RSETJHalc As New ADODB.Recordset 'remember to add reference to Microsoft ActiveX Data Objects 2.8 Library in .Net
         Try
 
             Cursor.Current = Cursors.WaitCursor
@@ -130,7 +131,6 @@ Partial Public Class frmStockRecords
                                     "AND (s3STOCKDESCRIPTION.sMADEIN = 1)"
 
 
-            Dim RSETJHalc As New ADODB.Recordset 'remember to add reference to Microsoft ActiveX Data Objects 2.8 Library in .Net
             RSETJHalc.ActiveConnection = Me.myDad.myConnection
             RSETJHalc.Open(strSQL2, , CursorTypeEnum.adOpenDynamic)
 
@@ -147,10 +147,10 @@ Partial Public Class frmStockRecords
                     ' Each order line adds the number of parts GetMyParts returns for its item, so
                     ' an item ordered on three lines is counted three times.
                     iCnt += s3GBCode.GetMyParts(RSETJHalc.Fields("sITEM").Value, Me.myDad).Items.Count
-                    RSETJHalc.MoveNext()
                     Me.pbBatch.Value = Me.pbBatch.Value + 1
                 Catch ex As Exception
                 End Try
+                RSETJHalc.MoveNext()
             End While
 
             RSETJHalc.Close()
@@ -169,7 +169,10 @@ Partial Public Class frmStockRecords
 
 
         Catch ex As Exception
-
+            If RSETJHalc.State <> ObjectStateEnum.adStateClosed Then
+                RSETJHalc.Close()
+            End If
+            s3GBCode.cMsgBoxOK("Ok", ex.Message, "Get Parts", True, False)
         End Try
         ' This sits after the Try so the cursor is restored whichever step fails.
         Cursor.Current = Cursors.Default
@@ -279,7 +282,7 @@ Partial Public Class frmStockRecords
             While RSET1.EOF = False
                 ' A groove is listed only when its x or y is non-zero. Its cell reads x, y and z
                 ' joined by "x", so 5, 3, 2 shows as "5x3x2".
-                If (RSET1.Fields("sGROOVE1x").Value = 0) And (RSET1.Fields("sGROOVE1y").Value = 0) Then
+                If (IsDBNull(RSET1.Fields("sGROOVE1x").Value) OrElse RSET1.Fields("sGROOVE1x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE1y").Value) OrElse RSET1.Fields("sGROOVE1y").Value = 0) Then
                     tstGroove1 = ""
                     tstGroove5 = ""
                     tstGroove9 = ""
@@ -289,7 +292,7 @@ Partial Public Class frmStockRecords
                     tstGroove9 = s3GBCode.FixNull(RSET1.Fields("sGROOVE1z").Value).ToString
                 End If
 
-                If (RSET1.Fields("sGROOVE2x").Value = 0) And (RSET1.Fields("sGROOVE2y").Value = 0) Then
+                If (IsDBNull(RSET1.Fields("sGROOVE2x").Value) OrElse RSET1.Fields("sGROOVE2x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE2y").Value) OrElse RSET1.Fields("sGROOVE2y").Value = 0) Then
                     tstGroove2 = ""
                     tstGroove6 = ""
                     tstGroove10 = ""
@@ -299,7 +302,7 @@ Partial Public Class frmStockRecords
                     tstGroove10 = s3GBCode.FixNull(RSET1.Fields("sGROOVE2z").Value).ToString
                 End If
 
-                If (RSET1.Fields("sGROOVE3x").Value = 0) And (RSET1.Fields("sGROOVE3y").Value = 0) Then
+                If (IsDBNull(RSET1.Fields("sGROOVE3x").Value) OrElse RSET1.Fields("sGROOVE3x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE3y").Value) OrElse RSET1.Fields("sGROOVE3y").Value = 0) Then
                     tstGroove3 = ""
                     tstGroove7 = ""
                     tstGroove11 = ""
@@ -309,7 +312,7 @@ Partial Public Class frmStockRecords
                     tstGroove11 = s3GBCode.FixNull(RSET1.Fields("sGROOVE3z").Value).ToString
                 End If
 
-                If (RSET1.Fields("sGROOVE4x").Value = 0) And (RSET1.Fields("sGROOVE4y").Value = 0) Then
+                If (IsDBNull(RSET1.Fields("sGROOVE4x").Value) OrElse RSET1.Fields("sGROOVE4x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE4y").Value) OrElse RSET1.Fields("sGROOVE4y").Value = 0) Then
                     tstGroove4 = ""
                     tstGroove8 = ""
                     tstGroove12 = ""
@@ -343,6 +346,7 @@ Partial Public Class frmStockRecords
                 RSET1.MoveNext()
             End While
         End If
+        RSET1.Close()
         Cursor.Current = Cursors.Default
     End Sub
 
