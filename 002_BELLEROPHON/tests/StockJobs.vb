@@ -846,6 +846,39 @@ Public Class StockJobs
         Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
     End Sub
 
+    ' Stock Blocking: a stock type blocked for one newly added customer type leaves another newly
+    ' added type, which has no option yet, in the blocking list.
+    <Fact>
+    Public Sub StockBlockingKeepsAnotherNewCustomerTypeWhenOneTakesAnOption()
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
+        t.txtCode.Text = "91"
+        t.txtDesc.Text = "Blocked type"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
+        Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
+        types.txtDivName.Text = "Export"
+        types.txtDivCode.Text = "EX"
+        Assert.Empty(s.Saying(Sub() types.btnAddNewDiv.PerformClick()))
+        For Each name In {"Export agent", "Export direct"}
+            types.txtCustName.Text = name
+            types.txtCustCode.Text = Left(name, 1) & Right(name, 2).ToUpper()
+            types.cboxCustDivision.SelectedItem = "Export"
+            Assert.Empty(s.Saying(Sub() types.btnAddNewCust.PerformClick()))
+        Next
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
+        Dim pick = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, text As String) v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) Convert.ToString(v.GetRowCellValue(i, col)) = text)
+        For Each name In {"Export agent", "Export direct"}
+            pick(f.gvCustTypes, "Customer Type", name)
+            Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Next
+        pick(f.gvBlocked, "Cust Type", "Export agent")
+        pick(f.gvProdTypes, "Description", "Blocked type")
+        Assert.Empty(s.Saying(Sub() f.btnAddProdType.PerformClick()))
+        f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
+        Assert.Contains("Export direct", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
+    End Sub
+
     ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;
     ' one with a field left empty is refused.
     <Fact>
