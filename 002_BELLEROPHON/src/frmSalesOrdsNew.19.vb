@@ -12,6 +12,8 @@ Partial Public Class frmSalesOrdsNew
         Cursor.Current = Cursors.WaitCursor
         Dim intThisItem As Short
         Dim myDefRangeID As Long
+        Dim rs2 As New Recordset
+        Dim rs As New Recordset
 
         Try
             UpdateData("s3ORDERS", "EXPLODED", "'True'", "SYSID=" & myOrdNo)
@@ -19,8 +21,6 @@ Partial Public Class frmSalesOrdsNew
             myDefRangeID = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim myParts As New ListView
             Dim myQuery As String = ""
-            Dim rs2 As New Recordset
-            Dim rs As New Recordset
             intThisItem = 0
             Dim myMade As Long = 0
 
@@ -60,6 +60,8 @@ Partial Public Class frmSalesOrdsNew
                         myQuery = myQuery & "WHERE (s3BILLOFMATERIALS.bSTOCKID = " & myParts.Items(intThisItem).SubItems(0).Text & ") AND (s3STOCKDESCRIPTION.sMADEIN = 'false') "
                         myQuery = myQuery & "AND (s3STOCKRANGECOSTING.sRANGEID = " & myMade.ToString & " OR s3STOCKRANGECOSTING.sRANGEID =" & myDefRangeID.ToString & ")"
                         rs.Open(myQuery, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+                        Do While Not rs.EOF AndAlso FixNullInt(rs.Fields("sRANGEID").Value) <> myMade : rs.MoveNext() : Loop
+                        If rs.EOF AndAlso rs.RecordCount > 0 Then rs.MoveFirst()
                         If rs.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs.Fields("bSTOCKID").Value.ToString, rs.Fields("sRANGEID").Value.ToString, rs2.Fields("sCARCASS").Value.ToString, rs.Fields("BOMQTY").Value.ToString, rs2.Fields("ITEMID").Value.ToString, GetBOMHanding(rs2.Fields("sITEM").Value.ToString, myParts.Items.Item(intThisItem).SubItems(0).Text))
                             If FixNullInt(rs.Fields("sTYPECODE").Value) = 2 Or FixNullInt(rs.Fields("sTYPECODE").Value) = 3 Then
@@ -123,6 +125,8 @@ Partial Public Class frmSalesOrdsNew
             rs2.Close()
 
         Catch ex As Exception
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If rs2.State = ObjectStateEnum.adStateOpen Then rs2.Close()
             cMsgBoxOK("Ok", "There was an Error Exploding the Boughtin Items. Please contact I.T. for further assistance.", "Error", False, False)
         End Try
         Cursor.Current = Cursors.Default
@@ -186,6 +190,7 @@ Partial Public Class frmSalesOrdsNew
                 rs.MoveNext()
             Loop
         End If
+        rs.Close()
         Dim myIBayCode As Long = GetID("SYSID", "s3ORDERPROGRESS", "oCODE='IBAY'")
         Dim myOrdCode As String = myIBayCode.ToString
         UpdateData("s3ORDERS", "ORDPROGRESS", myOrdCode, "SYSID=" & myOrdNo)
