@@ -18,12 +18,12 @@ Partial Public Class frmSalesOrdsNew
 
     Private Sub ExplodeHandles(ByVal myOrdNo As String)
 
+        Dim rsBOMS As Recordset = Nothing
+        Dim rsBOMItems As Recordset = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
             Dim notRequiredRangeID As Long = GetID("SYSID", "s3RANGES", "rRANGENAME='NOT REQUIRED'")
             Dim myStockFilter As New ListBox
-            Dim rsBOMS As Recordset
-            Dim rsBOMItems As Recordset
             Dim iCnt As Short = 0
             Dim iRangeID As Long = 0
             Dim strSQL As String = ""
@@ -131,6 +131,8 @@ Partial Public Class frmSalesOrdsNew
             rsBOMS.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            If rsBOMItems IsNot Nothing AndAlso rsBOMItems.State = ObjectStateEnum.adStateOpen Then rsBOMItems.Close()
+            If rsBOMS IsNot Nothing AndAlso rsBOMS.State = ObjectStateEnum.adStateOpen Then rsBOMS.Close()
             Cursor.Current = Cursors.Default
             cMsgBoxOK("Ok", "There was an Error Trying to Re-Explode the Handles. Please contact I.T. for further assistance.", "Error", False, False)
         End Try
