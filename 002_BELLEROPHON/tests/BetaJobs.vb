@@ -424,6 +424,12 @@ Public Class BetaJobs
         For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
             DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
         Next
+        ' (a source with a detail under it, as the marketing look-ups hold it: no screen here enters one)
+        ' picked with no detail is refused; the source cleared again wants no detail
+        s.Sql("INSERT INTO s3MARKETLEADS (SYSID, SOURCENAME, SOURCEPARENT) VALUES (?, 'Show', NULL), (?, 'Stand 4', ?)", 990571, 990572, 990571)
+        f.txtSourceMaster.Text = "Show"
+        Assert.Equal({"You must Enter a Valid Source Detail before you can Save the Order."}, s.Clicking(f.btnUpdateInfo))
+        f.txtSourceMaster.Text = ""
         Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
         Assert.Equal(s.Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), s.Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
         f.txtFindSO.Text = ord
