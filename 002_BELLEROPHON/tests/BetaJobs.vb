@@ -396,9 +396,13 @@ Public Class BetaJobs
         Assert.Empty(s.Clicking(types.btnAddNew))
         Dim door = StockItem("DOOR1", "Shaker", 20, "Doors", "Ivory")
         Dim drawer = StockItem("DRAWER1", "Shaker", 35, "Doors", "Ivory")
-        ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
+        ' (and a panel, of a type whose order lines hold one unit each)
+        types.txtCode.Text = "51" : types.txtDesc.Text = "Panels" : types.chkboxSplit.Checked = True
+        Assert.Empty(s.Clicking(types.btnAddNew))
+        Dim panel = StockItem("PANEL1", "Shaker", 10, "Panels", "Ivory")
+        ' (all three sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
         ' beta form behind the server-name gate, left to its own job)
-        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
+        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer, 990529, panel)
         ' (an invoice value summing the items' type, as Invoice Admin saves it: only Company Information
         ' opens Invoice Admin, and drops its page in the Help Desk and CRM editions, mySysMenu.vb)
         s.Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
@@ -441,6 +445,16 @@ Public Class BetaJobs
             f.txtQty.Text = item(1)
             Assert.Empty(s.Clicking(f.btnAddItem))
         Next
+        ' the panel added, half a panel refused on update, then the panel removed
+        f.txtItem.Text = "PANEL1"
+        Assert.Empty(Key(f.txtItem, Keys.Enter))
+        f.txtQty.Text = "1"
+        Assert.Empty(s.Clicking(f.btnAddItem))
+        f.GridViewOrdItems.FocusedRowHandle = Enumerable.Range(0, f.GridViewOrdItems.RowCount).Single(Function(i) CStr(f.GridViewOrdItems.GetRowCellValue(i, "Code")) = "PANEL1")
+        Assert.Empty(s.Saying(Sub() f.GetType().GetMethod("GridViewOrdItems_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.GridViewOrdItems, New KeyEventArgs(Keys.Enter)})))
+        f.txtQty.Text = "0.5"
+        Assert.Equal({"The Qty for this item must remain as 1. If you want to Add more then use the 'Add Item' button."}, s.Clicking(f.btnUpdateItem))
+        Assert.Equal({"Are you sure you want to Remove this Item?"}, s.Clicking(f.btnRemoveItem))
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ?", ord))
         Assert.Equal("75", s.Scalar("SELECT NetValue FROM agORDERPRICE WHERE OrderNo = ?", ord))
         Assert.Empty(Picking("Status", "Live Order", Sub() Press(f.txtOrdStatus)))
