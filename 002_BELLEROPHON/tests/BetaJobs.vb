@@ -463,6 +463,24 @@ Public Class BetaJobs
         Assert.Equal(Today.AddDays(30).ToString("MM/dd/yyyy"), CDate(s.Scalar("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord)).ToString("MM/dd/yyyy"))
         Assert.Equal("North", s.Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
     End Sub
+
+    ' Sales New's text search: an order note with an apostrophe in it is found by that text.
+    <Fact>
+    Public Sub SalesNewFindsAnOrderByNoteTextWithAnApostrophe()
+        EnterShared()
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew) ' (it may say that no invoice values are set up yet: the order starts all the same)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        ' (the order's note, as Update Info writes it)
+        s.Sql("UPDATE s3ORDERINFO SET sNOTES = ? WHERE sORDERID = ?", "Mrs O'Neill's kitchen", ord)
+        f.dtpSOFrom.DateTime = Today.AddDays(-1) : f.dtpSOTo.DateTime = Today
+        f.cboxTextOpts.SelectedItem = "Order Note Text"
+        f.txtSearchText.Text = "O'Neill"
+        Assert.Empty(Key(f.txtSearchText, Keys.Enter))
+        Assert.Equal({ord}, Enumerable.Range(0, f.dgViewOrders.RowCount).Select(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No"))))
+    End Sub
 End Class
 
 ' Security Codes, on a database of its own: its refusal wants a list with no sales staff in it yet.
