@@ -481,6 +481,18 @@ Public Class BetaJobs
         Assert.Empty(Key(f.txtSearchText, Keys.Enter))
         Assert.Equal({ord}, Enumerable.Range(0, f.dgViewOrders.RowCount).Select(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No"))))
     End Sub
+
+    ' Sales New's summary of the listed orders, ticked with no stock type counted in capacity: one row.
+    <Fact>
+    Public Sub SalesNewSummarisesTheListedOrders()
+        EnterShared()
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        f.chkSummary.Checked = True
+        Assert.Empty(s.Clicking(f.btnRefreshSOrds))
+        Assert.Equal(1, DirectCast(f.GridSOSummary.DataSource, DataTable).Rows.Count)
+    End Sub
 End Class
 
 ' Security Codes, on a database of its own: its refusal wants a list with no sales staff in it yet.
