@@ -464,22 +464,46 @@ Public Class BetaJobs
         Assert.Equal("North", s.Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
     End Sub
 
-    ' Sales New's text search: an order note with an apostrophe in it is found by that text.
+    ' Sales New's text search: an order note with an apostrophe in it is found by that text, and the
+    ' order's customer ref with one shows as it is.
     <Fact>
     Public Sub SalesNewFindsAnOrderByNoteTextWithAnApostrophe()
         EnterShared()
+        ' (an available range for the order's default range, as Ranges adds it)
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh("Stock & M.R.P", "Ranges"))
+        r.txtRangeName.Text = "Donegal"
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        r.cbAvail.Checked = True
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Clicking(r.btAddRange))
         Dim m = SalesOrders()
         Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
         m.bSalesNew1 = True
         s.Clicking(f.btnStartNew) ' (it may say that no invoice values are set up yet: the order starts all the same)
         Dim ord = f.lblORDERNO.Text.Substring(2)
-        ' (the order's note, as Update Info writes it)
-        s.Sql("UPDATE s3ORDERINFO SET sNOTES = ? WHERE sORDERID = ?", "Mrs O'Neill's kitchen", ord)
+        ' the order's customer and information keyed, its note and customer ref with apostrophes, and saved
+        f.txtCustRefNo.Text = "Rowan"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        Assert.Empty(s.Clicking(f.btnUseCustDetails))
+        Assert.Empty(s.Clicking(f.btnCopyFromCust))
+        f.txtSalesPerson.Text = "Sally Sales"
+        f.txtDefRange.Text = "Donegal"
+        f.txtDefCarcass.Text = "Ivory"
+        For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
+            DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
+        Next
+        f.txtNotes.Text = "Mrs O'Neill's kitchen"
+        f.txtCustRef.Text = "O'Neill"
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
         f.dtpSOFrom.DateTime = Today.AddDays(-1) : f.dtpSOTo.DateTime = Today
         f.cboxTextOpts.SelectedItem = "Order Note Text"
         f.txtSearchText.Text = "O'Neill"
         Assert.Empty(Key(f.txtSearchText, Keys.Enter))
         Assert.Equal({ord}, Enumerable.Range(0, f.dgViewOrders.RowCount).Select(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No"))))
+        ' (the order found, opened: its customer ref shows as written)
+        f.txtFindSO.Text = ord
+        Key(f.txtFindSO, Keys.Enter) ' (it may tell of no invoice values: it opens all the same)
+        Assert.Equal("O'Neill", f.txtCustRef.Text)
     End Sub
 
     ' Sales New's summary of the listed orders, ticked with no stock type counted in capacity: one row.
