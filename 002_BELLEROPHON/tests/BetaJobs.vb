@@ -517,6 +517,30 @@ Public Class BetaJobs
         Assert.Empty(s.Clicking(f.btnRefreshSOrds))
         Assert.Equal(1, DirectCast(f.GridSOSummary.DataSource, DataTable).Rows.Count)
     End Sub
+
+    ' Sales New: a Pre-Order's Acknowledgement with Print ticked and no collection note (the report
+    ' of the customer's type, ORDACK-TRADE, as Report Store keeps it) notes the print in the order's
+    ' internal notes.
+    <Fact>
+    Public Sub SalesNewNotesAnAcknowledgementPrintedWithoutACollectionNote()
+        EnterShared()
+        s.Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rREPORT) VALUES (?, ?, convert_to(?, 'UTF8'))", 990570, "ORDACK-TRADE", "ORDACK-TRADE")
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew)   ' (it may say that no invoice values are set up yet)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        f.txtCustRefNo.Text = "Alder"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        s.Clicking(f.btnUseCustDetails)
+        Picking("Status", "Pre-Order", Sub() Press(f.txtOrdStatus))
+        Assert.Equal("Pre-Order", f.txtOrdStatus.Text)
+        s.Saying(Sub() f.chViewSig.Checked = True)   ' (the totals panel, where Acknowledgement is, shows once the signature is ticked off)
+        s.Saying(Sub() f.chViewSig.Checked = False)
+        f.chkboxPrintAck.Checked = True
+        Assert.Empty(s.Clicking(f.btnAck))
+        Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+    End Sub
 End Class
 
 ' Security Codes, on a database of its own: its refusal wants a list with no sales staff in it yet.
