@@ -541,6 +541,28 @@ Public Class BetaJobs
         Assert.Empty(s.Clicking(f.btnAck))
         Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
     End Sub
+
+    ' Sales New: an order copied (Copy Order on the orders list) with a range picked for the copy
+    ' gives the new order that range.
+    <Fact>
+    Public Sub SalesNewCopiesAnOrderIntoTheRangePicked()
+        EnterShared()
+        StockItem("COPYDOOR", "Cottage")   ' (an available range to copy into)
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        f.txtCustRefNo.Text = "Birch"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        s.Clicking(f.btnUseCustDetails)
+        s.Clicking(f.btnRefreshSOrds)
+        f.dgViewOrders.FocusedRowHandle = Enumerable.Range(0, f.dgViewOrders.RowCount).Single(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No")) = ord)
+        s.Boxes.Run(Sub() f.bbiCopyOrder1.PerformClick())
+        f.tbRangeCopy.Text = "Cottage" : f.tbCarcCopy.Text = "Ivory"
+        Dim copied = Text.RegularExpressions.Regex.Match(s.Clicking(f.btnCopyOrder).Last(), "SO(\d+)").Groups(1).Value
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Cottage"), s.Scalar("SELECT sDEFRANGE FROM s3ORDERINFO WHERE sORDERID = ?", copied))
+    End Sub
 End Class
 
 ' Security Codes, on a database of its own: its refusal wants a list with no sales staff in it yet.
