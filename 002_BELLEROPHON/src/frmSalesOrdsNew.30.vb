@@ -91,7 +91,7 @@ Partial Public Class frmSalesOrdsNew
                     nOrderPrice = s3GBCode.GetNewSeed(myDad)
                     Try
                         myVals = nOrderPrice.ToString & "," & iNewOrdNo & "," & rst.Fields("sysInvoiceValues").Value.ToString & "," & rst.Fields("NetValue").Value.ToString & "," & _
-                        rst.Fields("VAT").Value.ToString & "," & rst.Fields("bOverrideVAT").Value.ToString & "," & rst.Fields("fOverrideVAL").Value.ToString & ",'" & _
+                        IIf(IsDBNull(rst.Fields("VAT").Value), "null", rst.Fields("VAT").Value.ToString) & "," & rst.Fields("bOverrideVAT").Value.ToString & "," & IIf(IsDBNull(rst.Fields("fOverrideVAL").Value), "null", rst.Fields("fOverrideVAL").Value.ToString) & ",'" & _
                         rst.Fields("vPaymentOpt").Value.ToString & "'," & myDad.UserId.ToString & ",'" & Format(Now, "MM/dd/yyyy HH:mm") & "'"
                         SaveData("agORDERPRICE", mySav, myVals)
                     Catch ex As Exception
@@ -109,7 +109,7 @@ Partial Public Class frmSalesOrdsNew
         'Copy the order types
         Dim nOrderTypes As Long
         nOrderTypes = s3GBCode.GetNewSeed(myDad)
-        myCMD = "INSERT INTO s3ORDERTYPE SELECT " & nOrderInfo.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & iNewOrdNo.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & MyOrder
+        myCMD = "INSERT INTO s3ORDERTYPE SELECT " & nOrderTypes.ToString & ", sLEVEL1, sLEVEL2, sLEVEL3, sLEVEL4, sLEVEL5, sLEVEL6, sLEVEL7, " & iNewOrdNo.ToString & ", sReason1, sReason2 FROM s3ORDERTYPE WHERE sORDID= " & MyOrder
         myOleCommand.CommandText = myCMD
         Try
             myOleCommand.ExecuteScalar()
