@@ -46,6 +46,8 @@ Partial Public Class frmSalesNew
                         mySql &= "WHERE (s3BILLOFMATERIALS.bSTOCKID = " & myL.Items(i).ToString & ") AND (s3STOCKDESCRIPTION.sMADEIN = 'false') "
                         mySql &= "AND (s3STOCKRANGECOSTING.sRANGEID = " & myI.ToString & " OR s3STOCKRANGECOSTING.sRANGEID =" & myConfID.ToString & ")"
                         rs2.Open(mySql, myDad.myConnection, 1, -1)
+                        Do While Not rs2.EOF AndAlso s3GBCode.FixNullInt(rs2.Fields("sRANGEID").Value) <> myI : rs2.MoveNext() : Loop
+                        If rs2.EOF AndAlso rs2.RecordCount > 0 Then rs2.MoveFirst()
                         If rs2.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs2.Fields("bSTOCKID").Value.ToString, rs2.Fields("sRANGEID").Value.ToString, rs.Fields("sCARCASS").Value.ToString, rs2.Fields("BOMQTY").Value.ToString, rs.Fields("ITEMID").Value.ToString, GetBOMHanding(rs.Fields("sITEM").Value.ToString, myL.Items(i).ToString))
                             If s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 2 Or s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 3 Then
@@ -148,6 +150,8 @@ Partial Public Class frmSalesNew
                         mySql &= "WHERE (s3BILLOFMATERIALS.bSTOCKID = " & myL.Items(i).SubItems(0).Text & ") AND (s3STOCKDESCRIPTION.sMADEIN = 'false') "
                         mySql &= "AND (s3STOCKRANGECOSTING.sRANGEID = " & myI.ToString & " OR s3STOCKRANGECOSTING.sRANGEID =" & myConfID.ToString & ")"
                         rs2.Open(mySql, myDad.myConnection, 1, -1)
+                        Do While Not rs2.EOF AndAlso s3GBCode.FixNullInt(rs2.Fields("sRANGEID").Value) <> myI : rs2.MoveNext() : Loop
+                        If rs2.EOF AndAlso rs2.RecordCount > 0 Then rs2.MoveFirst()
                         If rs2.RecordCount > 0 Then
                             AddExplodedItem(myOrdNo, rs2.Fields("bSTOCKID").Value.ToString, rs2.Fields("sRANGEID").Value.ToString, rs.Fields("sCARCASS").Value.ToString, rs2.Fields("BOMQTY").Value.ToString, rs.Fields("ITEMID").Value.ToString, GetBOMHanding(rs.Fields("sITEM").Value.ToString, myL.Items(i).SubItems(0).Text))
                             If s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 2 Or s3GBCode.FixNullInt(rs2.Fields("sTYPECODE").Value) = 3 Then
