@@ -72,6 +72,8 @@ Partial Public Class frmFactOrders2SF
                         "AND (s3STOCKRANGECOSTING.sRANGEID = " & myRang.ToString & " OR s3STOCKRANGECOSTING.sRANGEID =" & myNRID.ToString & ")"
 
                         handsRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                        Do While Not handsRS.EOF AndAlso FixNullInt(handsRS.Fields("sRANGEID").Value) <> myRang : handsRS.MoveNext() : Loop
+                        If handsRS.EOF AndAlso handsRS.RecordCount > 0 Then handsRS.MoveFirst()
                         ' Only the first row of the result is used for each BOM part.
                         If handsRS.RecordCount > 0 Then
 
@@ -232,6 +234,8 @@ Partial Public Class frmFactOrders2SF
                         "AND (s3STOCKRANGECOSTING.sRANGEID = " & myRang.ToString & " OR s3STOCKRANGECOSTING.sRANGEID =" & myNRID.ToString & ")"
 
                         handsRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                        Do While Not handsRS.EOF AndAlso FixNullInt(handsRS.Fields("sRANGEID").Value) <> myRang : handsRS.MoveNext() : Loop
+                        If handsRS.EOF AndAlso handsRS.RecordCount > 0 Then handsRS.MoveFirst()
                         ' Only the first row of the result is used for each BOM part.
                         If handsRS.RecordCount > 0 Then
 
