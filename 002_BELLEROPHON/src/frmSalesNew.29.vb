@@ -246,7 +246,7 @@ Partial Public Class frmSalesNew
                                     Try
                                         AutoCutOrder(iOrdNo)
                                     Catch ex As Exception
-
+                                        cMsgBoxOK("Ok", "Error auto cutting the follow-on order (SO" & iOrdNo & ").", "Error", False, False)
                                     End Try
                                 End If
                                 If bCalcPrices = True Then
