@@ -67,8 +67,8 @@ Partial Public Class frmSalesNew
                 iCustTypeID = FixNullInt(MyRec.Fields("TYPE").Value)
                 lblCUSTID.Text = MyRec.Fields("CUSTSYSID").Value
                 lblCUSTADDID.Text = MyRec.Fields("CUSTADDID").Value
-                lblOutletDisc.Text = MyRec.Fields("DISCOUNT").Value
-                lblOUTLETID.Text = MyRec.Fields("OUTLETID").Value
+                lblOutletDisc.Text = FixNullDbl(MyRec.Fields("DISCOUNT").Value)
+                lblOUTLETID.Text = FixNullInt(MyRec.Fields("OUTLETID").Value)
                 txtCustName.Text = MyRec.Fields("CUSTNAME").Value
                 txtOutlet.Text = FixNull(MyRec.Fields("OUTLET").Value)
                 txtSalesPerson.Text = FixNull(MyRec.Fields("MANAGER").Value)
