@@ -88,7 +88,7 @@ Partial Public Class frmSalesNew
                     '//..Change date
                     txtDelDate.Text = Format(RsTemp.Fields("sREQDELDATE").Value, "dd/MM/yyyy")
                 End If
-                txtCustRef.Text = s3GBCode.CheckString(s3GBCode.FixNull(RsTemp.Fields("sCUSTREF").Value))
+                txtCustRef.Text = s3GBCode.FixNull(RsTemp.Fields("sCUSTREF").Value)
                 '// Order Defaults
                 txtDefRange.Text = s3GBCode.FixNull(RsTemp.Fields("rRANGENAME").Value)
                 txtDefCarcass.Text = s3GBCode.FixNull(RsTemp.Fields("cNAME").Value)
