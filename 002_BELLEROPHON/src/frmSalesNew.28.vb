@@ -110,13 +110,13 @@ Partial Public Class frmSalesNew
 
                 ' Column 13 holds the s3ORDERDETAIL SYSID, so each row updates its own detail
                 ' record.
-                UpdateData("s3ORDERDETAIL", "sLIST", dChargePrice.ToString(), "SYSID=" & lvItem.SubItems(13).Text)
-                UpdateData("s3ORDERDETAIL", "sTOTALDISC", dGrossPrice.ToString(), "SYSID=" & lvItem.SubItems(13).Text)
+                UpdateData("s3ORDERDETAIL", "sLIST", dChargePrice.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & lvItem.SubItems(13).Text)
+                UpdateData("s3ORDERDETAIL", "sTOTALDISC", dGrossPrice.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & lvItem.SubItems(13).Text)
 
                 UpdateData("s3ORDERDETAIL", "SYSCURRENCIES", iCurrList.ToString(), "SYSID=" & lvItem.SubItems(13).Text)
                 ' The exchange rate is stored on each line beside the currency, so the line keeps
                 ' the rate in force when it was repriced.
-                UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString(), "SYSID=" & lvItem.SubItems(13).Text)
+                UpdateData("s3ORDERDETAIL", "sEXCHRATE", dExchRate.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & lvItem.SubItems(13).Text)
 
                 ' GET EACH ITEM TYPE AND ADD THE TOTALS FOR EACH OF THE TYPES
                 If lItemType.ToString = "14" Then
