@@ -185,6 +185,31 @@ Public Class SystemOptionsJobs
         Assert.Equal("High Street", CStr(f.GridViewOutlets.GetRowCellValue(0, "Outlet Name")))
     End Sub
 
+    ' Sales Outlets: an outlet with no address row, picked after one with an address, shows empty
+    ' address fields; the credit limit left blank (which the check allows) updates the outlet, as 0.
+    <Fact>
+    Public Sub SalesOutletsShowsNoAddressForAnOutletWithoutOneAndUpdatesABlankCreditLimit()
+        Dim m = s.SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = s.Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        f.txtOutletNo.Text = "31" : f.txtAccNo.Text = "WHARF" : f.txtOutletName.Text = "Wharf Exchange" : f.txtCredLimit.Text = "500"
+        f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
+        f.txtAdd1.Text = "1 Wharf St"
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+        s.Sql("INSERT INTO s3SALESOUTLETS (SYSID, CUSTOMERNO, ACCOUNTNO, NAME, DISCOUNT, DISPDISC, MARKUP) VALUES (?, ?, ?, ?, ?, ?, ?)", 990032, 32, "YARD", "Yard Shop", 0, 0, 0)
+        s.Boxes.Run(Sub() Session.Click(f.btnRefresh))
+        Dim row = Function(name As String) Enumerable.Range(0, f.GridViewOutlets.RowCount).Single(Function(i) CStr(f.GridViewOutlets.GetRowCellValue(i, "Outlet Name")) = name)
+        f.GridViewOutlets.FocusedRowHandle = row("Wharf Exchange")
+        Assert.Equal("1 Wharf St", f.txtAdd1.Text)
+        f.GridViewOutlets.FocusedRowHandle = row("Yard Shop")
+        Assert.Equal("", f.txtAdd1.Text)
+        f.GridViewOutlets.FocusedRowHandle = row("Wharf Exchange")
+        f.txtOutletName.Text = "Wharf Hall" : f.txtCredLimit.Text = ""
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnUpdate)))
+        Dim rs = s.Sql("SELECT NAME, CREDITLIMIT FROM s3SALESOUTLETS WHERE CUSTOMERNO = ?", 31)
+        Assert.Equal({"Wharf Hall", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
     ' Company Information adds the company's details, then shows them again for update.
     <Fact>
     Public Sub CompanyInformationAddsAndUpdatesTheDetails()
