@@ -484,6 +484,18 @@ Public Class HelpdeskJobs
         End Try
     End Sub
 
+    ' Show Reports runs an entry of My Reports whose report has since gone from the store (the list
+    ' keeps the entry, with no name): the screen says there is no such report.
+    <Fact>
+    Public Sub ShowReportsRunsAMyReportsEntryWhoseReportIsGone()
+        s.Sql("INSERT INTO agREPORTSTOREUSERREPS (SYSREPORTSTOREUSERREPS, iUSERID, SYSREPORTSTOREREPORTS) VALUES (?, ?, ?)", 990491, s.Main.UserId, 990492)
+        Dim f = Session.Find(Of frmShowReports)(s.OpenFresh("Reporting", "Show Reports"))
+        f.xtcReports.SelectedTabPage = f.XtraTabPage2
+        f.XtraTabControl1.SelectedTabPage = f.xtpMyReps
+        f.gvMyReports.FocusedRowHandle = RowOf(f.gvMyReports, "ID", "990491")
+        Assert.Contains("The Report that is being requested " & vbNewLine & "''" & vbNewLine & " does not exist.", s.Saying(Sub() f.btnRunReport.PerformClick()))
+    End Sub
+
     ' Report Store gives a report group the ticked reports: with one of them in the group already,
     ' the other is added and unticked, and only the one left ticked is said to be not added.
     <Fact>
