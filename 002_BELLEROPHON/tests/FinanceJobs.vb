@@ -999,6 +999,35 @@ Public Class FinanceJobs
         Assert.Equal({2.0, 0.0}, {CDbl(rs.Fields(0).Value), CDbl(rs.Fields(1).Value)})
     End Sub
 
+    ' Sales Orders > New Order: Longest Lead Time for an order with a bought-in line (its supplier's
+    ' lead time 7 days) and no line of a bill of materials names that supplier's code and lead time.
+    <Fact>
+    Public Sub SalesOrdersShowsTheLongestLeadTimeOfAnOrderWithNoBillOfMaterials()
+        EnterPurchasing()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE) VALUES (?, ?, ?, ?, ?, ?)", 939041, 939041, "SINK1", "Sink", "Sink", 930001)
+        Sellable(939041, 80)
+        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            939042, supplier, 939341, "TC-S1", "Sink", 40, 35, 7, 1, 1)
+        NewCustomer("Wren Homes")
+        Dim f = KeyOrder("Wren Homes", "Kitchen 14", more:={"SINK1", "1"})
+        Assert.Equal({"TC-S1 = 7 Days"}, s.Clicking(f.btLead))
+    End Sub
+
+    ' Sales Orders > New Order > Find Text: an order whose note holds an apostrophe (as Update Order
+    ' Info saves it) is listed when that text is searched for in the order notes.
+    <Fact>
+    Public Sub SalesOrdersFindsAnOrderByANoteWithAnApostrophe()
+        NewCustomer("Heron Homes")
+        Dim f = KeyOrder("Heron Homes", "Kitchen 15")
+        Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
+        s.Sql("UPDATE s3ORDERINFO SET sNOTES = ? WHERE sORDERID = ?", "Ring Mrs O'Neil first", ord)
+        f.txtSearchText.Text = "O'Neil"
+        f.cboxTextOpts.SelectedItem = "Order Note Text"
+        Assert.Empty(s.Clicking(f.btnFindText))
+        Assert.Contains(ord, f.dgOrders.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells(0).Value)))
+    End Sub
+
     ' Sales Orders > New Order: an assembly line amended to a cabinet (double-clicked in the list, its
     ' code typed over and the box left, Update Item) moves its price from the order's assembly total to its
     ' furniture total.
