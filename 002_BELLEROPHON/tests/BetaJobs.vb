@@ -290,6 +290,15 @@ Public Class BetaJobs
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL2 WHERE lDESC = ?", "DISPLAY"))
     End Sub
 
+    ' Sales Order Maint.: Remove (<) with no product type in the list removes nothing and says nothing.
+    <Fact>
+    Public Sub SalesOrderMaintRemoveWithNoProductTypeListedDoesNothing()
+        Dim sm = s.SysMenu()
+        Dim f = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
+        sm.bSOMaint = True
+        Assert.Empty(s.Clicking(f.btnRemoveProd))
+    End Sub
+
     ' Stock Texture (Stock & M.R.P): two textures made, each with a copy of the shipped Blank texture's
     ' image, and each linked to a material; a texture of a name already there is refused.
     <Fact>
