@@ -870,6 +870,30 @@ Public Class SystemOptionsCrmJobs
         Assert.True(stored.EOF)
     End Sub
 
+    ' Staff/Users' Job Roles page: with nothing picked in the edit list, Delete removes the role
+    ' found and picked in the delete list, and no other.
+    <Fact>
+    Public Sub JobRolesDeletesTheRolePickedInTheDeleteList()
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        For Each name In {"Fitter", "Glazier"}
+            roles.txtCustRole.Text = name
+            roles.comboStaff.SelectedItem = "System Administrator"
+            roles.comboEscStaff.SelectedItem = "System Administrator"
+            roles.comboType.SelectedItem = "Customer"
+            s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        Next
+        roles.txtCustRoleDelSearch.Text = "Glazier"
+        s.Boxes.Run(Sub() Session.Click(roles.btnCustRoleDelSearch))
+        roles.lsbDelRole.SelectedItem = "Glazier"
+        s.Boxes.Run(Sub() Session.Click(roles.btnDelRole))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Glazier"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Fitter"))
+    End Sub
+
     ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
     Private Function AddTask(ByVal name As String) As frmNewTask
         EnterJobRole()
