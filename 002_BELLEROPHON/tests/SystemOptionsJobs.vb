@@ -951,6 +951,29 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal("Flow Chart for CUSTOMER tasks.", chart.LabelControl1.Text)
         Assert.Contains("Name:FOLLOW UP" & vbLf & "Succ: NO TASK" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
     End Sub
+
+    ' My Shortcuts: the third of three shortcuts picked, the first deleted, Move Up puts the picked
+    ' one above the second.
+    <Fact>
+    Public Sub MyShortcutsMovesUpThePickedShortcutAfterADelete()
+        s.Open("User Options", "My Customisation")
+        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
+        For Each name In {"First", "Second", "Third"}
+            s.Boxes.Run(Sub() Session.Click(f.newShortcutBtn))
+            f.ListBoxControl1.SelectedItem = "My Customisation"
+            f.ImageListBoxControl1.SelectedIndex = 0
+            s.Boxes.Run(Sub() Session.Click(f.previewShortcutBtn))
+            f.shortcutNameTxtBox.Text = name
+            s.Boxes.Run(Sub() Session.Click(f.saveShortcutBtn))
+        Next
+        Dim labels = Function() f.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().ToList()
+        s.Boxes.Run(Sub() Session.Click(labels().Single(Function(l) l.Text = "Third")))
+        f.ListBoxControl4.SelectedIndex = 0
+        Assert.Equal({"Are you sure you want to delete your First shortcut?"}, s.Saying(Sub() Session.Click(f.deleteSelected)))
+        s.Boxes.Run(Sub() Session.Click(f.btnMoveUp))
+        Assert.Equal({"Third", "Second"}, labels().Select(Function(l) l.Text))
+    End Sub
 End Class
 
 ' Closing the main window with Yes (a session of its own, since it ends that session).
