@@ -894,6 +894,27 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Fitter"))
     End Sub
 
+    ' Staff/Users' Job Roles page: a role picked in the edit list and deleted, Update Role (still
+    ' shown) with a new name typed asks for a role.
+    <Fact>
+    Public Sub JobRolesUpdateAfterADeleteAsksForARole()
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Joiner"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        Session.Reveal(roles.lsbRoleEdit)
+        roles.lsbRoleEdit.SelectedItem = "Joiner"
+        Assert.Equal({"Please confirm you wish to remove role Joiner"}, s.Clicking(roles.btnDelRole))
+        roles.txtCustRole.Text = "Carpenter"
+        Assert.Equal({"Please Select A Role."}, s.Clicking(roles.btnUpdate))
+    End Sub
+
     ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
     Private Function AddTask(ByVal name As String) As frmNewTask
         EnterJobRole()
