@@ -20,9 +20,8 @@ Partial Public Class frmStockRecordsBAK
 
                 Dim lMyUID As Long = myDad.UserId
                 Dim sMyDate As String = Format(Now, "MM/dd/yyyy")
-                ' "hh" is a 12-hour clock with no AM/PM marker, so 15:20:05 is stored as 03:20:05.
-                ' The routing row below uses the 24-hour "HH".
-                Dim sMyTime As String = Format(Now, "hh:mm:ss")
+                ' "HH" is a 24-hour hour, as the routing row below uses, so 15:20:05 is stored as 15:20:05.
+                Dim sMyTime As String = Format(Now, "HH:mm:ss")
                 Dim lNewDescID As Long
                 Dim ldefDP As Long
                 Dim lMatType As Long
@@ -242,7 +241,7 @@ Partial Public Class frmStockRecordsBAK
 
         Dim lMyUID As Long = myDad.UserId
         Dim sMyDate As String = Format(Now, "MM/dd/yyyy")
-        Dim sMyTime As String = Format(Now, "hh:mm:ss")
+        Dim sMyTime As String = Format(Now, "HH:mm:ss")
         Dim lNewDescID As Long
         Dim ldefDP As Long
         Dim lMatType As Long
@@ -281,7 +280,7 @@ Partial Public Class frmStockRecordsBAK
         ' part.
         bPublish = False
         Try
-            bPublish = GetBool("bVAL", "s3ZCONST", "NAME='DRAW_POWER_PUBLISH", myDad)
+            bPublish = GetBool("bVAL", "s3ZCONST", "NAME='DRAW_POWER_PUBLISH'", myDad)
         Catch myerror As Exception
             cMsgBoxOK("OK", "There was an error retrieving the stock description", "Error", False, False)
         End Try
