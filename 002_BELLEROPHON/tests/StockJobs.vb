@@ -307,6 +307,21 @@ Public Class StockJobs
         Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
 
+    ' Stock Records' Levels tab: the stock at an item's one location in a range, set to 5 and then to
+    ' 0, sets the range's current level to 5 and then back to 0.
+    <Fact>
+    Public Sub StockRecordsSetsARangesLevelBackToNothing()
+        Dim id = StockItemWithARange(90, "PLINTH9", "Elm")
+        Dim f = FindItem("PLINTH9")
+        Session.Reveal(f.lvRangeLevels)
+        f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Elm").Selected = True
+        Assert.Equal({"Add this New Location for the Item?"}, s.PickingRow("BINPLINTH9", Sub() f.btrAddNewLoc.PerformClick()))
+        For Each level In {"5", "0"}
+            Edit(f, f.lrLocLev, level)
+            Assert.Equal({level, level}, {f.lrCur.Text, s.Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Elm"))})
+        Next
+    End Sub
+
     ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
     ' supplier's code and description for it.
     <Fact>
@@ -377,6 +392,33 @@ Public Class StockJobs
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
         Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
+    ' Stock Records' BOM tree shows each part under its own parent: an item with two legs, one leg
+    ' with one foot and the other with two, lists each foot under its leg.
+    <Fact>
+    Public Sub StockRecordsBomTreeShowsEachPartUnderItsParent()
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
+        For Each code In {"TVTOP", "TVLEGA", "TVLEGB", "TVFOOTA", "TVFOOTB1", "TVFOOTB2"}
+            f.tbNewItem.Text = code
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
+        Next
+        f.chkUnpublish.Checked = True
+        For Each link In {"TVLEGA>TVFOOTA", "TVLEGB>TVFOOTB1", "TVLEGB>TVFOOTB2", "TVTOP>TVLEGA", "TVTOP>TVLEGB"}
+            f.tbCode.Text = link.Split(">"c)(0)
+            Assert.Empty(s.Clicking(f.bCodeSearch))
+            Session.Reveal(f.tbAddCode)
+            f.tbAddCode.Text = link.Split(">"c)(1)
+            f.tbQTY.Text = "1"
+            s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+            f.cbHand.SelectedItem = "Unhanded"
+            Assert.Empty(s.Clicking(f.btAddSubFromCode))
+        Next
+        ' a node's text is "1 x CODE : description - handing"
+        Dim codeOf As Func(Of TreeNode, String) = Function(n) n.Text.Split(" "c)(2)
+        Dim legs = f.tvBom.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) codeOf(n) & ":" & String.Join(",", n.Nodes.Cast(Of TreeNode)().Select(codeOf)))
+        Assert.Equal({"TVLEGA:TVFOOTA", "TVLEGB:TVFOOTB1,TVFOOTB2"}, legs)
     End Sub
 
     ' Stock Book In/Out books 5 of an item in at a location and 2 out again: the location and the
