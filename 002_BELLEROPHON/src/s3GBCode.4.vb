@@ -393,7 +393,9 @@ Partial Module s3GBCode
             End With
             myStr = Nothing
             fsRead = New FileStream(cnstFILEPATH & "newtemp.jpg", FileMode.Open, FileAccess.Read)
-            uImage = Image.FromStream(fsRead)
+            Using myTmpImage As Image = Image.FromStream(fsRead)
+                uImage = New Bitmap(myTmpImage)
+            End Using
             fsRead.Close()
         End If
         myRec.Close()
@@ -419,7 +421,9 @@ Partial Module s3GBCode
             End With
             myStr = Nothing
             fsRead = New FileStream(cnstFILEPATH & "newtemp.jpg", FileMode.Open, FileAccess.Read)
-            uImage = Image.FromStream(fsRead)
+            Using myTmpImage As Image = Image.FromStream(fsRead)
+                uImage = New Bitmap(myTmpImage)
+            End Using
             fsRead.Close()
         End If
         myRec.Close()
