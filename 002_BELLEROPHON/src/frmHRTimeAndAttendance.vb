@@ -319,7 +319,9 @@ Public Class frmHRTimeAndAttendance
             End With
             myAdoStream = Nothing
             Dim myFileStream As New System.IO.FileStream("newtempPrint12345.jpg", IO.FileMode.Open, IO.FileAccess.Read)
-            myTempImage = System.Drawing.Image.FromStream(myFileStream)
+            Using myTmpImage As Image = System.Drawing.Image.FromStream(myFileStream)
+                myTempImage = New Bitmap(myTmpImage)
+            End Using
             myFileStream.Close()
 
         End If
