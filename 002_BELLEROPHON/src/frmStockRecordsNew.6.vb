@@ -66,7 +66,7 @@ Partial Public Class frmStockRecordsNew
                     ' "+" raises and "-" lowers; myField is used as the column name as given. Each
                     ' row is updated on its own, so rows already changed stay changed if a later
                     ' one fails.
-                    SQL = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & priceChange.ToString & " WHERE  SYSID=" & rsRanges.Fields("SYSID").Value.ToString
+                    SQL = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & priceChange.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE  SYSID=" & rsRanges.Fields("SYSID").Value.ToString
                     myUPCommand.Connection = myDad.myOleConnection
                     myUPCommand.CommandText = SQL
                     Try
