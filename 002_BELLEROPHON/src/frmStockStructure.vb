@@ -836,6 +836,7 @@ Public Class frmStockStructure
             myCommand.ExecuteScalar()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return 0
         End Try
 
         Return newSeed
