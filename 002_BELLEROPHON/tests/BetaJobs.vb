@@ -290,6 +290,15 @@ Public Class BetaJobs
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL2 WHERE lDESC = ?", "DISPLAY"))
     End Sub
 
+    ' Sales Order Maint.: Remove (<) with no product type in the list removes nothing and says nothing.
+    <Fact>
+    Public Sub SalesOrderMaintRemoveWithNoProductTypeListedDoesNothing()
+        Dim sm = s.SysMenu()
+        Dim f = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
+        sm.bSOMaint = True
+        Assert.Empty(s.Clicking(f.btnRemoveProd))
+    End Sub
+
     ' Stock Texture (Stock & M.R.P): two textures made, each with a copy of the shipped Blank texture's
     ' image, and each linked to a material; a texture of a name already there is refused.
     <Fact>
@@ -396,9 +405,13 @@ Public Class BetaJobs
         Assert.Empty(s.Clicking(types.btnAddNew))
         Dim door = StockItem("DOOR1", "Shaker", 20, "Doors", "Ivory")
         Dim drawer = StockItem("DRAWER1", "Shaker", 35, "Doors", "Ivory")
-        ' (both sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
+        ' (and a panel, of a type whose order lines hold one unit each)
+        types.txtCode.Text = "51" : types.txtDesc.Text = "Panels" : types.chkboxSplit.Checked = True
+        Assert.Empty(s.Clicking(types.btnAddNew))
+        Dim panel = StockItem("PANEL1", "Shaker", 10, "Panels", "Ivory")
+        ' (all three sold for kitchens, as the details page of Stock Records' newer item screen ticks them: a
         ' beta form behind the server-name gate, left to its own job)
-        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer)
+        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1), (?, ?, 1), (?, ?, 1)", 990509, door, 990519, drawer, 990529, panel)
         ' (an invoice value summing the items' type, as Invoice Admin saves it: only Company Information
         ' opens Invoice Admin, and drops its page in the Help Desk and CRM editions, mySysMenu.vb)
         s.Sql("INSERT INTO agINVOICEVALUES (SYSINVOICEVALUES, SNAME, SDESC, SYSVATTYPE, bSOAUTOCALC, sPRODTYPES, bNOVVAL, sJobRoles, bSOAutoCalcJob, iOrder) VALUES (?, 'GOODS', 'Goods', 1, 'True', '50', 'False', '', 'False', 0)", 990560)
@@ -424,6 +437,12 @@ Public Class BetaJobs
         For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
             DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
         Next
+        ' (a source with a detail under it, as the marketing look-ups hold it: no screen here enters one)
+        ' picked with no detail is refused; the source cleared again wants no detail
+        s.Sql("INSERT INTO s3MARKETLEADS (SYSID, SOURCENAME, SOURCEPARENT) VALUES (?, 'Show', NULL), (?, 'Stand 4', ?)", 990571, 990572, 990571)
+        f.txtSourceMaster.Text = "Show"
+        Assert.Equal({"You must Enter a Valid Source Detail before you can Save the Order."}, s.Clicking(f.btnUpdateInfo))
+        f.txtSourceMaster.Text = ""
         Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
         Assert.Equal(s.Scalar("SELECT SYSID FROM s3STAFF WHERE SURNAME = ?", "Sales"), s.Scalar("SELECT sSALES FROM s3ORDERINFO WHERE sORDERID = ?", ord))
         f.txtFindSO.Text = ord
@@ -435,6 +454,16 @@ Public Class BetaJobs
             f.txtQty.Text = item(1)
             Assert.Empty(s.Clicking(f.btnAddItem))
         Next
+        ' the panel added, half a panel refused on update, then the panel removed
+        f.txtItem.Text = "PANEL1"
+        Assert.Empty(Key(f.txtItem, Keys.Enter))
+        f.txtQty.Text = "1"
+        Assert.Empty(s.Clicking(f.btnAddItem))
+        f.GridViewOrdItems.FocusedRowHandle = Enumerable.Range(0, f.GridViewOrdItems.RowCount).Single(Function(i) CStr(f.GridViewOrdItems.GetRowCellValue(i, "Code")) = "PANEL1")
+        Assert.Empty(s.Saying(Sub() f.GetType().GetMethod("GridViewOrdItems_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.GridViewOrdItems, New KeyEventArgs(Keys.Enter)})))
+        f.txtQty.Text = "0.5"
+        Assert.Equal({"The Qty for this item must remain as 1. If you want to Add more then use the 'Add Item' button."}, s.Clicking(f.btnUpdateItem))
+        Assert.Equal({"Are you sure you want to Remove this Item?"}, s.Clicking(f.btnRemoveItem))
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3ORDERDETAIL WHERE sORDERID = ?", ord))
         Assert.Equal("75", s.Scalar("SELECT NetValue FROM agORDERPRICE WHERE OrderNo = ?", ord))
         Assert.Empty(Picking("Status", "Live Order", Sub() Press(f.txtOrdStatus)))
@@ -442,6 +471,106 @@ Public Class BetaJobs
         Assert.Equal(CStr(s3GBCode.cnstLIVEORDER), s.Scalar("SELECT ORDSTATUS FROM s3ORDERS WHERE SYSID = ?", ord))
         Assert.Equal(Today.AddDays(30).ToString("MM/dd/yyyy"), CDate(s.Scalar("SELECT sACTDATE FROM s3ORDERINFO WHERE sORDERID = ?", ord)).ToString("MM/dd/yyyy"))
         Assert.Equal("North", s.Scalar("SELECT t.rROUTENAME FROM s3ORDERSCHEDROUTES r JOIN s3DISPSCHEDULEDROUTES d ON d.SYSID = r.oSCHEDROUTEID JOIN s3DISPROUTESCHEDID c ON c.SYSID = d.dROUTEID JOIN s3DISPROUTES t ON t.SYSID = c.sSCHEDID WHERE r.oORDERID = ?", ord))
+    End Sub
+
+    ' Sales New's text search: an order note with an apostrophe in it is found by that text, and the
+    ' order's customer ref with one shows as it is.
+    <Fact>
+    Public Sub SalesNewFindsAnOrderByNoteTextWithAnApostrophe()
+        EnterShared()
+        ' (an available range for the order's default range, as Ranges adds it)
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh("Stock & M.R.P", "Ranges"))
+        r.txtRangeName.Text = "Donegal"
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        r.cbAvail.Checked = True
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Clicking(r.btAddRange))
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew) ' (it may say that no invoice values are set up yet: the order starts all the same)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        ' the order's customer and information keyed, its note and customer ref with apostrophes, and saved
+        f.txtCustRefNo.Text = "Rowan"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        Assert.Empty(s.Clicking(f.btnUseCustDetails))
+        Assert.Empty(s.Clicking(f.btnCopyFromCust))
+        f.txtSalesPerson.Text = "Sally Sales"
+        f.txtDefRange.Text = "Donegal"
+        f.txtDefCarcass.Text = "Ivory"
+        For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
+            DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
+        Next
+        f.txtNotes.Text = "Mrs O'Neill's kitchen"
+        f.txtCustRef.Text = "O'Neill"
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
+        f.dtpSOFrom.DateTime = Today.AddDays(-1) : f.dtpSOTo.DateTime = Today
+        f.cboxTextOpts.SelectedItem = "Order Note Text"
+        f.txtSearchText.Text = "O'Neill"
+        Assert.Empty(Key(f.txtSearchText, Keys.Enter))
+        Assert.Equal({ord}, Enumerable.Range(0, f.dgViewOrders.RowCount).Select(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No"))))
+        ' (the order found, opened: its customer ref shows as written)
+        f.txtFindSO.Text = ord
+        Key(f.txtFindSO, Keys.Enter) ' (it may tell of no invoice values: it opens all the same)
+        Assert.Equal("O'Neill", f.txtCustRef.Text)
+    End Sub
+
+    ' Sales New's summary of the listed orders, ticked with no stock type counted in capacity: one row.
+    <Fact>
+    Public Sub SalesNewSummarisesTheListedOrders()
+        EnterShared()
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        f.chkSummary.Checked = True
+        Assert.Empty(s.Clicking(f.btnRefreshSOrds))
+        Assert.Equal(1, DirectCast(f.GridSOSummary.DataSource, DataTable).Rows.Count)
+    End Sub
+
+    ' Sales New: a Pre-Order's Acknowledgement with Print ticked and no collection note (the report
+    ' of the customer's type, ORDACK-TRADE, as Report Store keeps it) notes the print in the order's
+    ' internal notes.
+    <Fact>
+    Public Sub SalesNewNotesAnAcknowledgementPrintedWithoutACollectionNote()
+        EnterShared()
+        s.Sql("INSERT INTO s3REPORTSTORE (SYSID, rNAME, rREPORT) VALUES (?, ?, convert_to(?, 'UTF8'))", 990570, "ORDACK-TRADE", "ORDACK-TRADE")
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew)   ' (it may say that no invoice values are set up yet)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        f.txtCustRefNo.Text = "Alder"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        s.Clicking(f.btnUseCustDetails)
+        Picking("Status", "Pre-Order", Sub() Press(f.txtOrdStatus))
+        Assert.Equal("Pre-Order", f.txtOrdStatus.Text)
+        s.Saying(Sub() f.chViewSig.Checked = True)   ' (the totals panel, where Acknowledgement is, shows once the signature is ticked off)
+        s.Saying(Sub() f.chViewSig.Checked = False)
+        f.chkboxPrintAck.Checked = True
+        Assert.Empty(s.Clicking(f.btnAck))
+        Assert.Contains("Printed the Order Acknowledgement.", s.Scalar("SELECT sNOTES2 FROM s3ORDERINFO WHERE sORDERID = ?", ord))
+    End Sub
+
+    ' Sales New: an order copied (Copy Order on the orders list) with a range picked for the copy
+    ' gives the new order that range.
+    <Fact>
+    Public Sub SalesNewCopiesAnOrderIntoTheRangePicked()
+        EnterShared()
+        StockItem("COPYDOOR", "Cottage")   ' (an available range to copy into)
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        f.txtCustRefNo.Text = "Birch"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        s.Clicking(f.btnUseCustDetails)
+        s.Clicking(f.btnRefreshSOrds)
+        f.dgViewOrders.FocusedRowHandle = Enumerable.Range(0, f.dgViewOrders.RowCount).Single(Function(i) CStr(f.dgViewOrders.GetRowCellValue(i, "Order No")) = ord)
+        s.Boxes.Run(Sub() f.bbiCopyOrder1.PerformClick())
+        f.tbRangeCopy.Text = "Cottage" : f.tbCarcCopy.Text = "Ivory"
+        Dim copied = Text.RegularExpressions.Regex.Match(s.Clicking(f.btnCopyOrder).Last(), "SO(\d+)").Groups(1).Value
+        Assert.Equal(s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Cottage"), s.Scalar("SELECT sDEFRANGE FROM s3ORDERINFO WHERE sORDERID = ?", copied))
     End Sub
 End Class
 

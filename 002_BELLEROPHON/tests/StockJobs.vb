@@ -307,6 +307,21 @@ Public Class StockJobs
         Assert.Equal({"You cannot add the location to the Item in this Range as it aleady exists."}, s.PickingRow("BINPANEL7", Sub() f.btrAddNewLoc.PerformClick()))
     End Sub
 
+    ' Stock Records' Levels tab: the stock at an item's one location in a range, set to 5 and then to
+    ' 0, sets the range's current level to 5 and then back to 0.
+    <Fact>
+    Public Sub StockRecordsSetsARangesLevelBackToNothing()
+        Dim id = StockItemWithARange(90, "PLINTH9", "Elm")
+        Dim f = FindItem("PLINTH9")
+        Session.Reveal(f.lvRangeLevels)
+        f.lvRangeLevels.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Elm").Selected = True
+        Assert.Equal({"Add this New Location for the Item?"}, s.PickingRow("BINPLINTH9", Sub() f.btrAddNewLoc.PerformClick()))
+        For Each level In {"5", "0"}
+            Edit(f, f.lrLocLev, level)
+            Assert.Equal({level, level}, {f.lrCur.Text, s.Scalar("SELECT sCURRENT FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Elm"))})
+        Next
+    End Sub
+
     ' Stock Records' Ranges tab tags a supplier against an item's range (once only) and adds the
     ' supplier's code and description for it.
     <Fact>
@@ -377,6 +392,33 @@ Public Class StockJobs
         Assert.Equal("Last costing run: Average", f.LabelControl1.Text)
         Dim r = s.Sql("SELECT sCOST, sCOSTTYPE FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id)
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
+    End Sub
+
+    ' Stock Records' BOM tree shows each part under its own parent: an item with two legs, one leg
+    ' with one foot and the other with two, lists each foot under its leg.
+    <Fact>
+    Public Sub StockRecordsBomTreeShowsEachPartUnderItsParent()
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
+        For Each code In {"TVTOP", "TVLEGA", "TVLEGB", "TVFOOTA", "TVFOOTB1", "TVFOOTB2"}
+            f.tbNewItem.Text = code
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(f.btAddNewItem))
+        Next
+        f.chkUnpublish.Checked = True
+        For Each link In {"TVLEGA>TVFOOTA", "TVLEGB>TVFOOTB1", "TVLEGB>TVFOOTB2", "TVTOP>TVLEGA", "TVTOP>TVLEGB"}
+            f.tbCode.Text = link.Split(">"c)(0)
+            Assert.Empty(s.Clicking(f.bCodeSearch))
+            Session.Reveal(f.tbAddCode)
+            f.tbAddCode.Text = link.Split(">"c)(1)
+            f.tbQTY.Text = "1"
+            s.Boxes.Run(Sub() Session.Invoke(f.cbHand, "OnDropDown", EventArgs.Empty))
+            f.cbHand.SelectedItem = "Unhanded"
+            Assert.Empty(s.Clicking(f.btAddSubFromCode))
+        Next
+        ' a node's text is "1 x CODE : description - handing"
+        Dim codeOf As Func(Of TreeNode, String) = Function(n) n.Text.Split(" "c)(2)
+        Dim legs = f.tvBom.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) codeOf(n) & ":" & String.Join(",", n.Nodes.Cast(Of TreeNode)().Select(codeOf)))
+        Assert.Equal({"TVLEGA:TVFOOTA", "TVLEGB:TVFOOTB1,TVFOOTB2"}, legs)
     End Sub
 
     ' Stock Book In/Out books 5 of an item in at a location and 2 out again: the location and the
@@ -844,6 +886,39 @@ Public Class StockJobs
         Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
         Assert.Contains("Trade counter", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
         Assert.Equal({"The customer type has already been added. Please add to the current blocking options for it."}, s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
+    End Sub
+
+    ' Stock Blocking: a stock type blocked for one newly added customer type leaves another newly
+    ' added type, which has no option yet, in the blocking list.
+    <Fact>
+    Public Sub StockBlockingKeepsAnotherNewCustomerTypeWhenOneTakesAnOption()
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
+        t.txtCode.Text = "91"
+        t.txtDesc.Text = "Blocked type"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiDivisions.PerformClick())
+        Dim types = Session.Find(Of frmCustTypes)(m.xtcSystem.SelectedTabPage)
+        types.txtDivName.Text = "Export"
+        types.txtDivCode.Text = "EX"
+        Assert.Empty(s.Saying(Sub() types.btnAddNewDiv.PerformClick()))
+        For Each name In {"Export agent", "Export direct"}
+            types.txtCustName.Text = name
+            types.txtCustCode.Text = Left(name, 1) & Right(name, 2).ToUpper()
+            types.cboxCustDivision.SelectedItem = "Export"
+            Assert.Empty(s.Saying(Sub() types.btnAddNewCust.PerformClick()))
+        Next
+        Dim f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
+        Dim pick = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, text As String) v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) Convert.ToString(v.GetRowCellValue(i, col)) = text)
+        For Each name In {"Export agent", "Export direct"}
+            pick(f.gvCustTypes, "Customer Type", name)
+            Assert.Empty(s.Saying(Sub() f.btnAddNewCustType.PerformClick()))
+        Next
+        pick(f.gvBlocked, "Cust Type", "Export agent")
+        pick(f.gvProdTypes, "Description", "Blocked type")
+        Assert.Empty(s.Saying(Sub() f.btnAddProdType.PerformClick()))
+        f = Session.Find(Of frmStockCustTypeBlock)(s.OpenFresh(Stock, "Stock Blocking"))
+        Assert.Contains("Export direct", Enumerable.Range(0, f.gvBlocked.RowCount).Select(Function(i) Convert.ToString(f.gvBlocked.GetRowCellValue(i, "Cust Type"))))
     End Sub
 
     ' Routes adds a route stage (description, code, cost) to the default machine group and lists it;

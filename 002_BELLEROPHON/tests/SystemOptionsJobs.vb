@@ -185,6 +185,31 @@ Public Class SystemOptionsJobs
         Assert.Equal("High Street", CStr(f.GridViewOutlets.GetRowCellValue(0, "Outlet Name")))
     End Sub
 
+    ' Sales Outlets: an outlet with no address row, picked after one with an address, shows empty
+    ' address fields; the credit limit left blank (which the check allows) updates the outlet, as 0.
+    <Fact>
+    Public Sub SalesOutletsShowsNoAddressForAnOutletWithoutOneAndUpdatesABlankCreditLimit()
+        Dim m = s.SysMenu()
+        EnterDivisionAndCustomerType(m)
+        Dim f = s.Screen(Of frmSalesOutlets)(m, m.bbiSalesOutlets)
+        f.txtOutletNo.Text = "31" : f.txtAccNo.Text = "WHARF" : f.txtOutletName.Text = "Wharf Exchange" : f.txtCredLimit.Text = "500"
+        f.cboxStatus.Text = "OK" : f.cboxType.Text = "End User" : f.cboxDivision.Text = "Retail"
+        f.txtAdd1.Text = "1 Wharf St"
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNew))
+        s.Sql("INSERT INTO s3SALESOUTLETS (SYSID, CUSTOMERNO, ACCOUNTNO, NAME, DISCOUNT, DISPDISC, MARKUP) VALUES (?, ?, ?, ?, ?, ?, ?)", 990032, 32, "YARD", "Yard Shop", 0, 0, 0)
+        s.Boxes.Run(Sub() Session.Click(f.btnRefresh))
+        Dim row = Function(name As String) Enumerable.Range(0, f.GridViewOutlets.RowCount).Single(Function(i) CStr(f.GridViewOutlets.GetRowCellValue(i, "Outlet Name")) = name)
+        f.GridViewOutlets.FocusedRowHandle = row("Wharf Exchange")
+        Assert.Equal("1 Wharf St", f.txtAdd1.Text)
+        f.GridViewOutlets.FocusedRowHandle = row("Yard Shop")
+        Assert.Equal("", f.txtAdd1.Text)
+        f.GridViewOutlets.FocusedRowHandle = row("Wharf Exchange")
+        f.txtOutletName.Text = "Wharf Hall" : f.txtCredLimit.Text = ""
+        Assert.Empty(s.Saying(Sub() Session.Click(f.btnUpdate)))
+        Dim rs = s.Sql("SELECT NAME, CREDITLIMIT FROM s3SALESOUTLETS WHERE CUSTOMERNO = ?", 31)
+        Assert.Equal({"Wharf Hall", "0"}, {CStr(rs.Fields(0).Value), CStr(rs.Fields(1).Value)})
+    End Sub
+
     ' Company Information adds the company's details, then shows them again for update.
     <Fact>
     Public Sub CompanyInformationAddsAndUpdatesTheDetails()
@@ -845,6 +870,51 @@ Public Class SystemOptionsCrmJobs
         Assert.True(stored.EOF)
     End Sub
 
+    ' Staff/Users' Job Roles page: with nothing picked in the edit list, Delete removes the role
+    ' found and picked in the delete list, and no other.
+    <Fact>
+    Public Sub JobRolesDeletesTheRolePickedInTheDeleteList()
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        For Each name In {"Fitter", "Glazier"}
+            roles.txtCustRole.Text = name
+            roles.comboStaff.SelectedItem = "System Administrator"
+            roles.comboEscStaff.SelectedItem = "System Administrator"
+            roles.comboType.SelectedItem = "Customer"
+            s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        Next
+        roles.txtCustRoleDelSearch.Text = "Glazier"
+        s.Boxes.Run(Sub() Session.Click(roles.btnCustRoleDelSearch))
+        roles.lsbDelRole.SelectedItem = "Glazier"
+        s.Boxes.Run(Sub() Session.Click(roles.btnDelRole))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Glazier"))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agJOBROLES WHERE sJobRole = ?", "Fitter"))
+    End Sub
+
+    ' Staff/Users' Job Roles page: a role picked in the edit list and deleted, Update Role (still
+    ' shown) with a new name typed asks for a role.
+    <Fact>
+    Public Sub JobRolesUpdateAfterADeleteAsksForARole()
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiStaff.PerformClick())
+        Dim staff = Session.Find(Of frmStaffAndUser)(m.xtcSystem.SelectedTabPage)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Joiner"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        Session.Reveal(roles.lsbRoleEdit)
+        roles.lsbRoleEdit.SelectedItem = "Joiner"
+        Assert.Equal({"Please confirm you wish to remove role Joiner"}, s.Clicking(roles.btnDelRole))
+        roles.txtCustRole.Text = "Carpenter"
+        Assert.Equal({"Please Select A Role."}, s.Clicking(roles.btnUpdate))
+    End Sub
+
     ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
     Private Function AddTask(ByVal name As String) As frmNewTask
         EnterJobRole()
@@ -901,6 +971,29 @@ Public Class SystemOptionsCrmJobs
         Dim chart = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
         Assert.Equal("Flow Chart for CUSTOMER tasks.", chart.LabelControl1.Text)
         Assert.Contains("Name:FOLLOW UP" & vbLf & "Succ: NO TASK" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
+    End Sub
+
+    ' My Shortcuts: the third of three shortcuts picked, the first deleted, Move Up puts the picked
+    ' one above the second.
+    <Fact>
+    Public Sub MyShortcutsMovesUpThePickedShortcutAfterADelete()
+        s.Open("User Options", "My Customisation")
+        s.Boxes.Run(Sub() s.Main.openMyShortcuts.PerformClick())
+        Dim f = Session.Find(Of frmShortcutPage)(s.Main.xtcMain.SelectedTabPage)
+        For Each name In {"First", "Second", "Third"}
+            s.Boxes.Run(Sub() Session.Click(f.newShortcutBtn))
+            f.ListBoxControl1.SelectedItem = "My Customisation"
+            f.ImageListBoxControl1.SelectedIndex = 0
+            s.Boxes.Run(Sub() Session.Click(f.previewShortcutBtn))
+            f.shortcutNameTxtBox.Text = name
+            s.Boxes.Run(Sub() Session.Click(f.saveShortcutBtn))
+        Next
+        Dim labels = Function() f.FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().ToList()
+        s.Boxes.Run(Sub() Session.Click(labels().Single(Function(l) l.Text = "Third")))
+        f.ListBoxControl4.SelectedIndex = 0
+        Assert.Equal({"Are you sure you want to delete your First shortcut?"}, s.Saying(Sub() Session.Click(f.deleteSelected)))
+        s.Boxes.Run(Sub() Session.Click(f.btnMoveUp))
+        Assert.Equal({"Third", "Second"}, labels().Select(Function(l) l.Text))
     End Sub
 End Class
 
