@@ -122,12 +122,7 @@ Public Class frmSalesOrders
 			Me.tcSalesOrders.SelectedIndex = Me.tcSalesOrders.TabCount - 1
 			frm.FormStart()
 		Else
-			For Each tp As TabPage In tcSalesOrders.TabPages
-				If tp.Controls.Count > 0 AndAlso TypeOf tp.Controls(0) Is frmCustomers Then
-					tcSalesOrders.SelectedTab = tp
-					Exit For
-				End If
-			Next
+			SelectTabOf(GetType(frmCustomers))
 		End If
 	End Sub
 
@@ -236,12 +231,7 @@ Public Class frmSalesOrders
                 Me.tcSalesOrders.SelectedIndex = Me.tcSalesOrders.TabCount - 1
                 frm.FormStart()
             Else
-                For Each tp As TabPage In tcSalesOrders.TabPages
-                    If tp.Controls.Count > 0 AndAlso TypeOf tp.Controls(0) Is frmCusts Then
-                        tcSalesOrders.SelectedTab = tp
-                        Exit For
-                    End If
-                Next
+                SelectTabOf(GetType(frmCusts))
             End If
         End If
     End Sub
@@ -301,6 +291,16 @@ Public Class frmSalesOrders
     Private Sub frmGen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Runs once at Load, after InitializeComponent has created every designer control.
         Me.ItterateControls(Me)
+    End Sub
+
+    ' Both customers screens' tabs are titled "Customers", so each is found by the form it holds.
+    Private Sub SelectTabOf(ByVal formType As Type)
+        For Each tp As TabPage In tcSalesOrders.TabPages
+            If tp.Controls.Count > 0 AndAlso formType.IsInstanceOfType(tp.Controls(0)) Then
+                tcSalesOrders.SelectedTab = tp
+                Exit For
+            End If
+        Next
     End Sub
 
 End Class

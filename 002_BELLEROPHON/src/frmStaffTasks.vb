@@ -232,12 +232,9 @@ Public Class frmStaffTasks
     End Sub
 
     Private Sub ClearEmbeddedScreen()
-        Dim oldControls(XtraTabPage1.Controls.Count - 1) As Control
-        XtraTabPage1.Controls.CopyTo(oldControls, 0)
-        XtraTabPage1.Controls.Clear()
-        For Each oldControl As Control In oldControls
-            oldControl.Dispose()
-        Next
+        Do While XtraTabPage1.Controls.Count > 0
+            XtraTabPage1.Controls(0).Dispose()
+        Loop
     End Sub
 
 #Region "help"

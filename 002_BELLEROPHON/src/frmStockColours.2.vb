@@ -127,12 +127,9 @@ Partial Public Class frmStockColours
             stockVals.clbProdTypes.Items(0).CheckState = CheckState.Checked
             stockVals.getValuations(recID)
             ' Clearing the panel stops repeated refreshes from stacking titles and grids.
-            Dim oldControls(pnlStockVals.Controls.Count - 1) As System.Windows.Forms.Control
-            pnlStockVals.Controls.CopyTo(oldControls, 0)
-            pnlStockVals.Controls.Clear()
-            For Each oldControl As System.Windows.Forms.Control In oldControls
-                oldControl.Dispose()
-            Next
+            Do While pnlStockVals.Controls.Count > 0
+                pnlStockVals.Controls(0).Dispose()
+            Loop
             If lastStockVals IsNot Nothing Then lastStockVals.Dispose()
             lastStockVals = stockVals
             txtTitle = New DevExpress.XtraEditors.TextEdit
