@@ -1014,14 +1014,16 @@ Public Class FinanceJobs
         Assert.Equal({"TC-S1 = 7 Days"}, s.Clicking(f.btLead))
     End Sub
 
-    ' Sales Orders > New Order > Find Text: an order whose note holds an apostrophe (as Update Order
+    ' Sales Orders > New Order > Find Text: an order whose note holds an apostrophe (saved by Update Order
     ' Info saves it) is listed when that text is searched for in the order notes.
     <Fact>
     Public Sub SalesOrdersFindsAnOrderByANoteWithAnApostrophe()
         NewCustomer("Heron Homes")
         Dim f = KeyOrder("Heron Homes", "Kitchen 15")
         Dim ord = CInt(f.lblORDERNO.Text.Substring(2))
-        s.Sql("UPDATE s3ORDERINFO SET sNOTES = ? WHERE sORDERID = ?", "Ring Mrs O'Neil first", ord)
+        s.Boxes.Run(Sub() f.tcNewOrder.SelectedTab = f.tpOrderInfo)
+        f.txtNotes.Text = "Ring Mrs O'Neil first"
+        s.Boxes.Run(Sub() f.btnUpdateInfo.PerformClick())
         f.txtSearchText.Text = "O'Neil"
         f.cboxTextOpts.SelectedItem = "Order Note Text"
         Assert.Empty(s.Clicking(f.btnFindText))
