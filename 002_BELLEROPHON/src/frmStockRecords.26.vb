@@ -128,6 +128,7 @@ Partial Public Class frmStockRecords
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            myRange.Close()
         End If
         ' Runs whether or not anything was found.
         edgechecks()
@@ -354,18 +355,17 @@ Partial Public Class frmStockRecords
                 Loop
                 r.Close()
             Catch ex As Exception
+                If r IsNot Nothing AndAlso r.State = ADODB.ObjectStateEnum.adStateOpen Then r.Close()
             End Try
         End If
     End Sub
 
     Private Sub btUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUpdate.Click
-        ' And does not short-circuit, so every condition is evaluated. A zero quantity or an empty
-        ' handing gets the same message as a missing selection.
-        If lvBOM.SelectedItems.Count > 0 And Val(s3GBCode.FixNullInt(tbQTY.Text)) > 0 And cbHand.Text <> "" Then
+        ' And does not short-circuit, so every condition is evaluated. A zero quantity, an empty
+        ' handing or one not picked from the list gets the same message as a missing selection.
+        If lvBOM.SelectedItems.Count > 0 And Val(s3GBCode.FixNullInt(tbQTY.Text)) > 0 And cbHand.Text <> "" And cbHand.SelectedIndex >= 0 Then
             'save to database with subroutine
             UpdateData("s3BILLOFMATERIALS", "bQTY", "SYSID=" + lvBOM.SelectedItems(0).SubItems(3).Text, Val(tbQTY.Text).ToString(System.Globalization.CultureInfo.InvariantCulture))
-            ' Needs cbHand.SelectedIndex to point at a loaded entry; -1 would make this lookup
-            ' throw.
             UpdateData("s3BILLOFMATERIALS", "bHANDING", "SYSID=" + lvBOM.SelectedItems(0).SubItems(3).Text, cbSYSHAND.Items(cbHand.SelectedIndex).ToString)
             UpdateBom(iStockSYSCODE)
         Else
@@ -394,7 +394,8 @@ Partial Public Class frmStockRecords
             aa = InStr(X, " : ")
             'get " x " position
             bb = InStr(X, " x ") + 3
-            If aa = 0 Then aa = Len(tvBom.SelectedNode.Text)
+            If bb = 3 Then bb = 1
+            If aa = 0 Then aa = Len(tvBom.SelectedNode.Text) + 1
             'set tbCode to stock code of the selected node
             Dim Y As String = Mid(X, bb, aa - bb)
             tbCode.Text = Trim(Y)
@@ -506,28 +507,33 @@ Partial Public Class frmStockRecords
         End If
     End Sub
 
-    Private Sub CopyRoute(ByVal copyFrom As Long, ByVal copyTo As Long)
-        'first delete old route on the target product
+    Private Function CopyRoute(ByVal copyFrom As Long, ByVal copyTo As Long) As Boolean
+        ' A copy onto itself leaves the routing as it is.
+        If copyFrom = copyTo Then Return True
         Dim myCommand As New System.Data.OleDb.OleDbCommand
         Dim s As String
-        ' The delete runs before the source is read, so copying a product onto itself leaves it
-        ' with no routing. Nothing here is in a transaction, so a failure during the inserts
-        ' leaves the target partly copied.
+        ' The source is read before the delete, so a source with no routing leaves the target as
+        ' it was. Nothing here is in a transaction, so a failure during the inserts leaves the
+        ' target partly copied.
+        Dim x As New ADODB.Recordset
+        Dim p As String
+        p = "SELECT * from s3STOCKROUTING where sSTOCKID=" & copyFrom.ToString
+        x.ActiveConnection = myDad.myConnection
+        x.Open(p)
+        If x.EOF Then
+            x.Close()
+            s3GBCode.cMsgBoxOK("Ok", "Error in route copy", "Error", True)
+            Exit Function
+        End If
+
+        'then delete old route on the target product
         s = "DELETE from s3STOCKROUTING where sstockid=" & copyTo.ToString
         myCommand.Connection = myDad.myOleConnection
         myCommand.CommandText = s
         myCommand.ExecuteScalar()
 
         'then copy new route to the target product
-        Dim x As New ADODB.Recordset
-        Dim p As String
-        p = "SELECT * from s3STOCKROUTING where sSTOCKID=" & copyFrom.ToString
-        x.ActiveConnection = myDad.myConnection
-        x.Open(p)
         Try
-            ' ADO raises an error on MoveFirst when the recordset is empty, so a source with no
-            ' routing shows the error message and leaves the target with no routing, as it was
-            ' already deleted above.
             x.MoveFirst()
             Do While x.EOF = False
                 Dim insContext As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
@@ -540,17 +546,34 @@ Partial Public Class frmStockRecords
                 insContext.ExecuteScalar()
                 x.MoveNext()
             Loop
+            CopyRoute = True
         Catch s3Err As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error in route copy", "Error", True)
         End Try
+        x.Close()
 
-    End Sub
+    End Function
 
-    Private Sub CopyColours(ByVal copyFrom As Long, ByVal copyTo As Long)
+    Private Function CopyColours(ByVal copyFrom As Long, ByVal copyTo As Long) As Boolean
         ' colours
-        'first delete old colours on the target product
+        ' A copy onto itself leaves the colours as they are.
+        If copyFrom = copyTo Then Return True
         Dim myCommand As New System.Data.OleDb.OleDbCommand
         Dim s As String
+        ' The source is read before the deletes, so a source with no colours leaves the target
+        ' as it was.
+        Dim x As New ADODB.Recordset
+        Dim p As String
+        p = "SELECT * from s3STOCKCOLOURS where sSTOCKID=" & copyFrom.ToString
+        x.ActiveConnection = myDad.myConnection
+        x.Open(p)
+        If x.EOF Then
+            x.Close()
+            s3GBCode.cMsgBoxOK("Ok", "Error in colour copy", "Error", True)
+            Exit Function
+        End If
+
+        'then delete old colours on the target product
         s = "DELETE from s3STOCKCOLOURS where sstockid = " & copyTo.ToString
         myCommand.Connection = myDad.myOleConnection
         myCommand.CommandText = s
@@ -563,15 +586,7 @@ Partial Public Class frmStockRecords
         myCommand.ExecuteScalar()
 
         'then copy new colours to the target product
-        Dim x As New ADODB.Recordset
-        Dim p As String
-        p = "SELECT * from s3STOCKCOLOURS where sSTOCKID=" & copyFrom.ToString
-        x.ActiveConnection = myDad.myConnection
-        x.Open(p)
-
         Try
-            ' As in CopyRoute, an empty source raises on MoveFirst, leaving the target with no
-            ' colours and no levels after the deletes above.
             x.MoveFirst()
             Do While x.EOF = False
                 Dim insContext As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
@@ -593,16 +608,17 @@ Partial Public Class frmStockRecords
 
                 x.MoveNext()
             Loop
+            CopyColours = True
         Catch s3Err As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error in colour copy", "Error", True)
         End Try
-    End Sub
+        x.Close()
+    End Function
 
     Private Sub btcop2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btcop2.Click
         Dim i As Long = ReturnOne("s3STOCKDESCRIPTION", "sSTOCKID", "sOURCODE = '" & Replace(tbCop2.Text, "'", "''") & "'")
         If i > 0 Then
-            CopyRoute(i, iStockSYSCODE)
-            s3GBCode.cMsgBoxOK("Ok", "Copied", "Success")
+            If CopyRoute(i, iStockSYSCODE) Then s3GBCode.cMsgBoxOK("Ok", "Copied", "Success")
             UpdateRouting(iStockSYSCODE)
         Else
             s3GBCode.cMsgBoxOK("Ok", "Product to copy from not found", "Error", True)
@@ -626,8 +642,7 @@ Partial Public Class frmStockRecords
     Private Sub btCopy3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCopy3.Click
         Dim i As Long = ReturnOne("s3STOCKDESCRIPTION", "sSTOCKID", "sOURCODE = '" & Replace(tbCopy3.Text, "'", "''") & "'")
         If i > 0 Then
-            CopyColours(i, iStockSYSCODE)
-            s3GBCode.cMsgBoxOK("Ok", "Copied", "Success")
+            If CopyColours(i, iStockSYSCODE) Then s3GBCode.cMsgBoxOK("Ok", "Copied", "Success")
             UpdateColours(iStockSYSCODE)
         Else
             s3GBCode.cMsgBoxOK("Ok", "Product to copy from not found", "Error", True)
