@@ -124,7 +124,7 @@ Partial Public Class frmStockRecords
 			For MyRow = 0 To myListView.Items.Count - 1
 				If (myListView.Items(MyRow).Selected = True) Then myselectedrow = MyRow
 			Next
-			If myselectedrow > -1 Then
+			If myselectedrow > -1 AndAlso lvRanges.SelectedItems.Count > 0 AndAlso lvSupps.SelectedItems.Count > 0 Then
 				' GetID returning 0 means this supplier is not yet on this stock item and range.
 				' Rows must be selected in both lvRanges and lvSupps.
 				If GetID("SYSID", "s3STOCKSUPPS", "sSUPPID" & "=" & myListView.Items(myselectedrow).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID=" & lvRanges.SelectedItems.Item(0).SubItems(4).Text, myDad) = 0 Then
