@@ -326,7 +326,7 @@ Partial Public Class frmStockRecords
                     myCopyRec.Close()
                 Catch Except As Exception
                     myCopyRec.Close()
-                    myCopySuppRec.Close()
+                    If myCopySuppRec.State <> ObjectStateEnum.adStateClosed Then myCopySuppRec.Close()
                     bCopyErr = True
                     myCopyErr &= "5.Stock Ranges & Supplier Info" & vbCrLf
                 End Try
@@ -800,9 +800,12 @@ Partial Public Class frmStockRecords
 
             'Size Master Panel in BOM Tab
             If .tcStock.SelectedTab Is .tpBOM Then
-                .SplitContainer1.Height = .tpBOM.Height - .Panel12.Height - 75
-                ' The splitter sits at half the height: 400 puts it at 200.
-                .SplitContainer1.SplitterDistance = CInt(.SplitContainer1.Height / 2)
+                Dim myBOMHeight As Integer = .tpBOM.Height - .Panel12.Height - 75
+                If myBOMHeight > .SplitContainer1.Panel1MinSize + .SplitContainer1.Panel2MinSize + .SplitContainer1.SplitterWidth Then
+                    .SplitContainer1.Height = myBOMHeight
+                    ' The splitter sits at half the height: 400 puts it at 200.
+                    .SplitContainer1.SplitterDistance = CInt(.SplitContainer1.Height / 2)
+                End If
             End If
 
             'Size Master Panel in Supplier Tab
@@ -812,8 +815,11 @@ Partial Public Class frmStockRecords
 
             'Size Master Panel in Route Tab
             If .tcStock.SelectedTab Is .tpRoute Then
-                .SplitContainer3.Height = .tpRoute.Height - 50
-                .SplitContainer3.SplitterDistance = CInt(.SplitContainer3.Height / 2)
+                Dim myRouteHeight As Integer = .tpRoute.Height - 50
+                If myRouteHeight > .SplitContainer3.Panel1MinSize + .SplitContainer3.Panel2MinSize + .SplitContainer3.SplitterWidth Then
+                    .SplitContainer3.Height = myRouteHeight
+                    .SplitContainer3.SplitterDistance = CInt(.SplitContainer3.Height / 2)
+                End If
             End If
 
 
