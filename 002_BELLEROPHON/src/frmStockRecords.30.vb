@@ -37,7 +37,7 @@ Partial Public Class frmStockRecords
         SqlStr = "SELECT * FROM S3STOCKSUPPS WHERE (S3STOCKSUPPS.sSTOCKID = " & stockID & ") AND (S3STOCKSUPPS.sRANGEID = " & rangeID & ")"
         myRecordset.Open(SqlStr, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         r = 0
-        If myRecordset.RecordCount > 1 Then
+        If myRecordset.RecordCount > 0 Then
             myRecordset.MoveFirst()
             Do While Not myRecordset.EOF
                 r = r + 1
@@ -66,6 +66,7 @@ Partial Public Class frmStockRecords
             myCom.CommandText = SqlStr
             getMy = FixNullDbl(myCom.ExecuteScalar)
         Else
+            myRecordset.Close()
 
         End If
     End Function
@@ -248,6 +249,7 @@ Partial Public Class frmStockRecords
                     myCom.ExecuteScalar()
                     UpdateUserMod()
                 Catch ex As Exception
+                    cMsgBoxOK("Ok", "The publish date could not be saved.", "Error", False, False)
 
                 End Try
             End If
@@ -266,6 +268,7 @@ Partial Public Class frmStockRecords
             myCom.ExecuteScalar()
             UpdateUserMod()
         Catch ex As Exception
+            cMsgBoxOK("Ok", "The publish date could not be cleared.", "Error", False, False)
 
         End Try
     End Sub
@@ -431,6 +434,7 @@ Partial Public Class frmStockRecords
 
                         ' Read in the fields for the current line
                         Dim currentFields() As String = .ReadFields
+                        addNewCodeTo = False
 
                         ' Add a new row to the grid for the current line
 
