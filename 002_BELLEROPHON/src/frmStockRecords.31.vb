@@ -131,7 +131,7 @@ Partial Public Class frmStockRecords
     End Sub
     Private Sub gvRanges_CellValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvRanges.CellValueChanging
         If e.Column.Name = "colRange" Then
-            gvRanges.OptionsBehavior.Editable = False
+            e.Column.OptionsColumn.AllowEdit = False
         End If
         gvRanges.OptionsBehavior.Editable = True
     End Sub
@@ -389,7 +389,7 @@ Partial Public Class frmStockRecords
             myRangeCostID = s3GBCode.GetID("SYSID", "s3STOCKRANGECOSTING", "sSTOCKID=" & myStockID & " AND sRANGEID=" & myRangeID, myDad)
             ' Nothing is removed unless CheckRangeUsed returns an empty string; otherwise the
             ' range is left on the product without a message.
-            strCost = CheckRangeUsed(iStockSYSCODE.ToString, myRangeID, myRangeCostID.ToString)
+            strCost = CheckRangeUsed(myStockID, myRangeID, myRangeCostID.ToString)
             If strCost = "" Then
                 ' All deletes share one command on the same connection. A failure part way leaves
                 ' the earlier deletes in place and shows one error.
@@ -405,7 +405,7 @@ Partial Public Class frmStockRecords
                 c.CommandText = "DELETE FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & myStockID & " AND sRANGEID = " & myRangeID
                 c.Connection = myDad.myOleConnection
                 c.ExecuteScalar()
-                c.CommandText = "DELETE FROM s3STOCKLOCLEVEL WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sCOLOURID = " & myRangeID
+                c.CommandText = "DELETE FROM s3STOCKLOCLEVEL WHERE sSTOCKID=" & myStockID & " AND sCOLOURID = " & myRangeID
                 c.Connection = myDad.myOleConnection
                 c.ExecuteScalar()
             End If
@@ -460,7 +460,7 @@ Partial Public Class frmStockRecords
                 c.Connection = myDad.myOleConnection
                 c.ExecuteScalar()
             End If
-            AddRangeLevels(CLng(iStockSYSCODE.ToString), CLng(myRangeID))
+            AddRangeLevels(CLng(myStockID), CLng(myRangeID))
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error adding range.", "Error", False, False)
         End Try
