@@ -110,7 +110,7 @@ Partial Public Class frmStockRecords
 
         pbcRanges.Properties.Maximum = gvRangeFile.RowCount - 1
         pbcRanges.Properties.Minimum = 0
-        pbcRanges.Position = pbCopy.Properties.Minimum
+        pbcRanges.Position = pbcRanges.Properties.Minimum
         pbcRanges.Properties.Step = 1
 
         Dim bMadeIn As Boolean
@@ -402,6 +402,7 @@ Partial Public Class frmStockRecords
                     gvBOMBomFile.AddNewRow()
                     gvBOMBomFile.RefreshData()
                     iRow = gvBOMBomFile.RowCount - 1
+                    CodeToggle = False
                     'loop for end of array
                     For Each currentField As String In currentRow
                         sArr = currentField
