@@ -635,7 +635,7 @@ Partial Public Class frmStockRecords
         Dim cUsed As DataColumn
         Dim sSQL As String
 
-        gcRanges.DataSource = clearTable
+        gcColours.DataSource = clearTable
         cUsed = New DataColumn("Tick")
         cUsed.DataType = Type.GetType("System.Boolean")
         cUsed.DefaultValue = False
