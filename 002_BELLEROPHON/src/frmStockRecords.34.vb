@@ -110,7 +110,7 @@ Partial Public Class frmStockRecords
     End Function
 
     Private Sub gvColours_CellValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvColours.CellValueChanging
-        If e.Column.Name = "colColour" Then gvColours.OptionsBehavior.Editable = False
+        If e.Column.Name = "colColour" Then e.Column.OptionsColumn.AllowEdit = False
         gvColours.OptionsBehavior.Editable = True
     End Sub
 
