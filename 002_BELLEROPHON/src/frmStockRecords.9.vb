@@ -60,8 +60,8 @@ Partial Public Class frmStockRecords
             If strSymbol = "" Then strSymbol = s3GBCode.cnstCurrSymbol
             Label76.Text = "Ret Cost " & strSymbol
             Label78.Text = "Com Cost " & strSymbol
-            lvSupplierPrices.Columns(2).Text = "Ret Cost" & strSymbol
-            lvSupplierPrices.Columns(3).Text = "Com Cost" & strSymbol
+            lvSupplierPrices.Columns(2).Text = "Ret Cost " & strSymbol
+            lvSupplierPrices.Columns(3).Text = "Com Cost " & strSymbol
         Catch ex As Exception
 
         End Try
@@ -159,7 +159,13 @@ Partial Public Class frmStockRecords
         If colB > 255 Then colB = 255
         sender.forecolor = Color.FromArgb(colA, colR, colG, colB)
         sender.ImageIndex = 1
-        sender.Font = New Font(CType(sender, Label).Font, FontStyle.Bold)
+        Call SwapLabelFont(CType(sender, Label), FontStyle.Bold)
+    End Sub
+
+    Private Sub SwapLabelFont(ByVal lbl As Label, ByVal style As FontStyle)
+        Dim oldFont As Font = lbl.Font
+        lbl.Font = New Font(oldFont, style)
+        If lbl.Parent IsNot Nothing AndAlso oldFont IsNot lbl.Parent.Font Then oldFont.Dispose()
     End Sub
 
     ''' <summary>
@@ -171,7 +177,7 @@ Partial Public Class frmStockRecords
         sender.forecolor = cSwapForeColour
         sender.BorderStyle = BorderStyle.None
         sender.imageindex = -1
-        sender.Font = New Font(CType(sender, Label).Font, FontStyle.Regular)
+        Call SwapLabelFont(CType(sender, Label), FontStyle.Regular)
 
     End Sub
 
@@ -323,12 +329,13 @@ Partial Public Class frmStockRecords
         cmdFind.Connection = myDad.myOleConnection
         cmdFind.CommandText = strCommand
         Try
-            ' Returns "" if the query throws and Nothing if no row matches. That value is written
-            ' as the side's type.
+            ' Returns the bare word null if the query throws or no row matches. That value is
+            ' written as the side's type.
             getDefaultType = cmdFind.ExecuteScalar
         Catch exOLe As Exception
 
         End Try
+        If String.IsNullOrEmpty(getDefaultType) Then getDefaultType = "null"
     End Function
 
     ''' <summary>
