@@ -9,16 +9,19 @@ Partial Public Class frmStockRecordsBAK
         tQuery = "SELECT * FROM s3STOCKDESCRIPTION where sStockID=" + RecNo.ToString
         rsCode.Open(tQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
-            ' If no row matches, MoveFirst throws and is caught, so the labels keep whatever text
-            ' they already had.
+            ' The labels are cleared first; if no row matches, MoveFirst throws and is caught,
+            ' so the labels stay empty.
+            lProductCode.Text = ""
+            lShortDesc.Text = ""
+            lShortDescBOM.Text = ""
             rsCode.MoveFirst()
 
 
-            lProductCode.Text = rsCode.Fields("sOURCODE").Value
-            lShortDesc.Text = rsCode.Fields("sSHORTDESC").Value
+            lProductCode.Text = Convert.ToString(rsCode.Fields("sOURCODE").Value)
+            lShortDesc.Text = Convert.ToString(rsCode.Fields("sSHORTDESC").Value)
 
             ' The BOM label shows the same short description as lShortDesc.
-            lShortDescBOM.Text = rsCode.Fields("sSHORTDESC").Value
+            lShortDescBOM.Text = Convert.ToString(rsCode.Fields("sSHORTDESC").Value)
         Catch ex As Exception
 
         End Try
