@@ -74,8 +74,8 @@ Partial Public Class frmStockRecordsBAK
 
     ''' <summary>
     ''' Builds the BOM tree under the node keyed "K" &amp; nodeno, recursing once per level. Keys
-    ''' encode depth only, so many nodes can share a key, and Find(..., True)(0) attaches to the
-    ''' first match in search order.
+    ''' encode depth only, so before a branch is added the older nodes of its key give the key up,
+    ''' and Find(..., True)(0) attaches to the branch just added.
     ''' </summary>
     Private Sub UpdateTVBom(ByVal RecNo As Long, ByVal nodeno As Integer)
         Dim lv1 As ListView, i As Integer
@@ -88,6 +88,7 @@ Partial Public Class frmStockRecordsBAK
                 ' parts list.
                 Dim txt As String = lv1.Items(i).SubItems(1).Text + " x " + GetCodeAndDescription(CLng(lv1.Items(i).SubItems(0).Text)) + " - " + lv1.Items(i).SubItems(2).Text
                 Dim nodekey As String = "K" & (nodeno + 1).ToString
+                ReleaseBomKey(nodekey)
                 tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(nodekey, txt)
                 UpdateTVBom(CLng(lv1.Items(i).SubItems(0).Text), nodeno + 1)
                 ' GoTo nextNode skips to the next item, the same as Continue For.
@@ -106,6 +107,7 @@ Partial Public Class frmStockRecordsBAK
             If PartCount(CLng(lv2.Items(0).SubItems(0).Text)) > 1 Then
                 Dim txt As String = lv1.Items(i).SubItems(1).Text + " x " + GetCodeAndDescription(CLng(lv1.Items(i).SubItems(0).Text)) + " - " + lv1.Items(i).SubItems(2).Text
                 Dim nodekey As String = "K" & (nodeno + 1).ToString
+                ReleaseBomKey(nodekey)
                 tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(nodekey, txt)
                 UpdateTVBom(CLng(lv1.Items(i).SubItems(0).Text), nodeno + 1)
                 GoTo nextNode
@@ -122,6 +124,12 @@ Partial Public Class frmStockRecordsBAK
                 tvBom.Nodes.Find("K" & nodeno.ToString, True)(0).Nodes.Add(nodekey, txt)
             End If
 nextNode:
+        Next
+    End Sub
+
+    Private Sub ReleaseBomKey(ByVal nodekey As String)
+        For Each n As System.Windows.Forms.TreeNode In tvBom.Nodes.Find(nodekey, True)
+            n.Name = ""
         Next
     End Sub
 
@@ -147,9 +155,9 @@ nextNode:
                 SQL = SQL & "LEFT OUTER JOIN s3STOCKSTRUCTURE ON s3STOCKDESCRIPTION.sSTOCKID = s3STOCKSTRUCTURE.sSTOCKID "
                 SQL = SQL & "WHERE s3STOCKDESCRIPTION.sSTOCKID=" & rst.Fields("bCHILD").Value.ToString
                 rstChild.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
-                ' A child with no description row throws here and ends the list at that point;
-                ' rows already added stay.
-                rstChild.MoveFirst()
+                ' A child with no description row adds nothing and the list carries on with the
+                ' next line.
+                If Not rstChild.EOF Then rstChild.MoveFirst()
                 Do Until rstChild.EOF
                     item = New ListViewItem(FixNull(rstChild.Fields("sDESCRIPTION").Value))
                     item.Checked = False
@@ -203,7 +211,7 @@ nextNode:
             Do Until rst.EOF
                 SQL = "SELECT * FROM s3COLOURS where SYSID=" & rst.Fields("sCOLOURID").Value.ToString
                 rstChild.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
-                rstChild.MoveFirst()
+                If Not rstChild.EOF Then rstChild.MoveFirst()
                 Do Until rstChild.EOF
                     item = New ListViewItem(FixNull(rstChild.Fields("cDESCRIPTION").Value))
                     item.Checked = False
@@ -211,7 +219,7 @@ nextNode:
                     ' Cost is shown to two places, e.g. 12.5 becomes "£12.50".
                     Cost = Format(FixNullDbl(rst.Fields("sCOST").Value), "0.00")
                     item.SubItems.Add("£" + Cost.ToString)
-                    item.SubItems.Add(rst.Fields("cCODE").Value)
+                    item.SubItems.Add(FixNull(rst.Fields("cCODE").Value))
                     lvColours.Items.Add(item)
                     rstChild.MoveNext()
                 Loop
