@@ -234,9 +234,13 @@ Partial Public Class frmStockRecordsBAK
                 End With
                 stmBLOB = Nothing
                 objFS = New System.IO.FileStream(s3GBCode.cnstFILEPATH & "s3TmpImg.tmp", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                objIMG = Image.FromStream(objFS)
-                pbDrawing.Image = objIMG
-                objFS.Close()
+                Try
+                    objIMG = Image.FromStream(objFS)
+                    pbDrawing.Image = New Bitmap(objIMG)
+                    objIMG.Dispose()
+                Finally
+                    objFS.Close()
+                End Try
                 lNoImage.Visible = False
             End If
         Catch ex As Exception
@@ -381,6 +385,7 @@ Partial Public Class frmStockRecordsBAK
             SetTabImage(tpCosting, myRs.Fields("sc8").Value)
             myRs.Close()
         Catch ex As Exception
+            If myRs.State = ObjectStateEnum.adStateOpen Then myRs.Close()
 
         End Try
         IsTabDone()
@@ -491,9 +496,9 @@ Partial Public Class frmStockRecordsBAK
             myRecSet.MoveFirst()
             iStockSYSCODE = myRecSet.Fields("SYSID").Value
             UpdateTabs(iStockSYSCODE)
-            myRecSet.Close()
             edgechecks()
         End If
+        myRecSet.Close()
 
     End Sub
 #End Region
