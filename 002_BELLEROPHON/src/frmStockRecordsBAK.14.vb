@@ -70,6 +70,7 @@ Partial Public Class frmStockRecordsBAK
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            mySearchrs.Close()
         End If
         edgechecks()
     End Sub
@@ -132,6 +133,7 @@ Partial Public Class frmStockRecordsBAK
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            mySearchrs.Close()
         End If
         edgechecks()
     End Sub
@@ -157,8 +159,8 @@ Partial Public Class frmStockRecordsBAK
             mySearchrs.MoveFirst()
             iStockSYSCODE = mySearchrs.Fields("sSTOCKID").Value
             UpdateTabs(iStockSYSCODE)
-            mySearchrs.Close()
         End If
+        mySearchrs.Close()
 
     End Sub
 
@@ -332,9 +334,9 @@ Partial Public Class frmStockRecordsBAK
                 lvSupps.Items.AddRange(New ListViewItem() {SuppToAdd})
                 mySearchrs.MoveNext()
             Loop
-            lblDefSupCount.Text = iDefCount
 
         End If
+        lblDefSupCount.Text = iDefCount
         mySearchrs.Close()
     End Sub
 
@@ -410,6 +412,7 @@ Partial Public Class frmStockRecordsBAK
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            mySearchrs.Close()
         End If
     End Sub
 End Class
