@@ -160,7 +160,10 @@ Partial Public Class frmStockRecordsBAK
 
                     UpdateRangeCurrentLevel()
             End Select
-        Catch : End Try
+        Catch
+            lUpdateLabel.Text = lOldText
+            s3GBCode.cMsgBoxOK("Ok", "The change could not be saved.", "Save Error", False, False)
+        End Try
 
         EditBox.Visible = False
     End Sub
