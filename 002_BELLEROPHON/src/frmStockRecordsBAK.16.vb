@@ -443,7 +443,7 @@ Partial Public Class frmStockRecordsBAK
         Dim strVal As String
         SQL = "SELECT * FROM s3STOCKLEVELS WHERE sSTOCKID=" & myStock.ToString
         RS.Open(SQL, myDad.myConnection, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-        RS.MoveFirst()
+        If RS.RecordCount > 0 Then RS.MoveFirst()
         If nodo = False Then
             ProgressBar1.Minimum = 0
             ProgressBar1.Maximum = RS.RecordCount
@@ -482,6 +482,7 @@ Partial Public Class frmStockRecordsBAK
 
             RS.MoveNext()
         Loop
+        RS.Close()
 
     End Sub
     Private Sub btDefLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDefLoc.Click
