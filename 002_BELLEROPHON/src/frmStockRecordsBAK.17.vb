@@ -30,6 +30,7 @@ Partial Public Class frmStockRecordsBAK
                 ProgressBar1.Value = SysID
                 Mystock.MoveNext()
             Loop
+            Mystock.Close()
 
 
 
@@ -581,8 +582,8 @@ Partial Public Class frmStockRecordsBAK
         Dim iNew_ID As Long
         Dim lvx As ListView = s3GBCode.DbPicker("Tick Ranges to Add or Click Ok to Exit", myDad.myConnection, lv, "SELECT rRANGENAME,0 as LIST,0 as LEAD,SYSID FROM s3RANGES WHERE rAVAILABLE='True' ORDER BY rRANGENAME ASC")
         If lvx.CheckedItems.Count > 0 Then
+            Dim rsRanges As New ADODB.Recordset
             Try
-                Dim rsRanges As New ADODB.Recordset
                 Dim sSQL As String = ""
 
                 Cursor.Current = Cursors.WaitCursor
@@ -650,6 +651,7 @@ Partial Public Class frmStockRecordsBAK
                     s3GBCode.cMsgBoxOK("Ok", "Please rememeber to add relevant Supplier information for this product for the Ranges you have added.", "Bought In Item", , )
                 End If
             Catch ex As Exception
+                If rsRanges.State = ObjectStateEnum.adStateOpen Then rsRanges.Close()
                 s3GBCode.cMsgBoxOK("Ok", "There was an Error Adding the selected Ranges.", "Error", , )
             End Try
 
