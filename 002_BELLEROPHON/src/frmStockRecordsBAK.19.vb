@@ -45,9 +45,9 @@ Partial Public Class frmStockRecordsBAK
     End Function
     Function FixNum(ByVal myNum As Double) As String
         Try
-            ' Double.ToString follows the current culture's decimal separator, and this text goes
+            ' The invariant culture always gives a dot as decimal separator, and this text goes
             ' straight into SQL.
-            Return myNum.ToString
+            Return myNum.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "0.0"
         End Try
@@ -323,6 +323,7 @@ Partial Public Class frmStockRecordsBAK
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        Myset.Close()
 
         Return 1
     End Function
@@ -577,6 +578,7 @@ Partial Public Class frmStockRecordsBAK
                 s3GBCode.cMsgBoxOK("Ok", "A '" & Me.tbAddCode.Text & "' has no BOM.", "No BOM Found", False, False)
 
             End Try
+            RSMe.Close()
 
         Else
             s3GBCode.cMsgBoxOK("Ok", "A '" & Me.tbAddCode.Text & "' was not Found.", "Not Found", False, False)
