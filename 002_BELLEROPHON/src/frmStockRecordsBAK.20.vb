@@ -101,6 +101,7 @@ Partial Public Class frmStockRecordsBAK
                         ' already added; later parents can still be added.
                         lbSearchResults.Items.Clear()
                         lbSearchBACK.Items.Clear()
+                        iCount = 0
                     End Try
                     oRecords.MoveNext()
                 Loop
@@ -182,6 +183,7 @@ Partial Public Class frmStockRecordsBAK
             sDESCMAT = recSet.Fields("sDESCMAT").Value.ToString
         Catch ex As Exception
         End Try
+        recSet.Close()
 
         Dim g As System.Drawing.Graphics = ppea.Graphics
         ' With millimetres and scale 1, all positions below are in mm. The barcode is drawn 10 mm
@@ -367,8 +369,9 @@ Partial Public Class frmStockRecordsBAK
 
             If cMsgBox("Yes", "No", "Are you sure you want to Add the Image to this Item?", "Confirm Adding Image", False, False) = 1 Then
 
+                Dim rs As ADODB.Recordset = Nothing
+                Dim BS As ADODB.Stream = Nothing
                 Try
-                    Dim rs As ADODB.Recordset
                     Dim strSQL As String
 
                     rs = New ADODB.Recordset
@@ -378,7 +381,6 @@ Partial Public Class frmStockRecordsBAK
                     ' shown.
                     rs.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
-                    Dim BS As ADODB.Stream
                     BS = New ADODB.Stream
                     BS.Type = ADODB.StreamTypeEnum.adTypeBinary
                     BS.Open()
@@ -388,11 +390,17 @@ Partial Public Class frmStockRecordsBAK
                     rs.Update()
 
                     rs.Close()
+                    BS.Close()
                     BS = Nothing
                     ' Reload the picture from the database so the form shows what was stored.
                     GetItemImage(iStockSYSCODE)
                     cMsgBoxOK("Ok", "The Image was Added to the Item.", "Success", False, False)
                 Catch ex As Exception
+                    If BS IsNot Nothing AndAlso BS.State = ADODB.ObjectStateEnum.adStateOpen Then BS.Close()
+                    If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+                        If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+                        rs.Close()
+                    End If
                     cMsgBoxOK("Ok", "There was an Error Adding the Image File.", "Error", False, False)
                 End Try
 
@@ -524,6 +532,7 @@ Partial Public Class frmStockRecordsBAK
         If rs.RecordCount > 0 Then
             iLeadT = FixNullInt((rs.Fields("sLEADTIME").Value))
         End If
+        rs.Close()
 
         UpdateData("s3STOCKRANGECOSTING", "sLEADTIME", "SYSID=" & lvRanges.SelectedItems(0).SubItems(3).Text, iLeadT.ToString)
         lLeadTime.Text = iLeadT
