@@ -127,7 +127,7 @@ Partial Public Class frmStockRecordsBAK
                 End If
                 myC = myC + 1
             End While
-            If SuppItem > -1 Then
+            If SuppItem > -1 AndAlso lvRanges.SelectedItems.Count > 0 Then
                 ' Needs a selected item in lvRanges, whose SubItems(4) holds the range id. A
                 ' result of 0 is treated as no existing link for this supplier, stock item and
                 ' range.
@@ -423,12 +423,14 @@ Partial Public Class frmStockRecordsBAK
                         sTimeNow & "','False','False','False','False','False','False','False','False')"
                     objCmdSelect.Connection = myDad.myOleConnection
                     objCmdSelect.CommandText = sql1
-                    ' An insert failure is only shown in a message. The steps below still run with
-                    ' the new id.
+                    ' An insert failure is shown in a message and the add stops there.
                     Try
                         objCmdSelect.ExecuteScalar()
                     Catch ex As Exception
                         MsgBox(ex.ToString)
+                        sender.enabled = True
+                        Cursor.Current = Cursors.Default
+                        Exit Sub
                     End Try
                     ' The new id must be current before UpdateTabs and ADDBOM use it.
                     iStockSYSCODE = CLng(sStockCode)
