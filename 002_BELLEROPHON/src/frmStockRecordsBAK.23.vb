@@ -391,7 +391,7 @@ Partial Public Class frmStockRecordsBAK
                             Try
                                 dTot += mcm.ExecuteScalar
                             Catch ex As Exception
-
+                                Throw
                             End Try
                         End If
 
@@ -410,7 +410,7 @@ Partial Public Class frmStockRecordsBAK
                             Try
                                 dTot += bcm.ExecuteScalar
                             Catch ex As Exception
-
+                                Throw
                             End Try
                         End If
                     End If
@@ -445,6 +445,8 @@ Partial Public Class frmStockRecordsBAK
 
         Catch ex As Exception
             If showError Then cMsgBoxOK("OK", ex.ToString, "Error on Cost update", True, True)
+        Finally
+            If rp.State = ObjectStateEnum.adStateOpen Then rp.Close()
         End Try
     End Sub
     Private Sub btCostCurrent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCostCurrent.Click
@@ -481,6 +483,8 @@ Partial Public Class frmStockRecordsBAK
             cMsgBoxOK("OK", "Success", "Cost Update", False, True)
         Catch ex As Exception
             cMsgBoxOK("OK", ex.ToString, "Error on Batch Cost update", True, True)
+        Finally
+            If rsDes.State = ObjectStateEnum.adStateOpen Then rsDes.Close()
         End Try
 
 
