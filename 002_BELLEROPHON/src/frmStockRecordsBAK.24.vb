@@ -45,6 +45,7 @@ Partial Public Class frmStockRecordsBAK
                         myRs.MoveNext()
                     End While
                 End If
+                myRs.Close()
                 If blDup = False Then
                     If s3GBCode.cMsgBox("Yes", "No", "Add this New Location for the Item?", "Confirm New Location", False, False) = 1 Then
                         Dim sNSEED As String = s3GBCode.GetNewSeed(myDad).ToString
@@ -174,8 +175,8 @@ Partial Public Class frmStockRecordsBAK
             myRs.MoveFirst()
             iStockSYSCODE = myRs.Fields("SYSID").Value
             UpdateTabs(iStockSYSCODE)
-            myRs.Close()
         End If
+        myRs.Close()
         iBackStockSYSCODE = sSTOCKCODE
         edgechecks()
     End Sub
@@ -211,18 +212,21 @@ Partial Public Class frmStockRecordsBAK
                 Try
 
                     ttotts = ttotts + s3GBCode.GetMyParts(myRS.Fields("sITEM").Value, myDad).Items.Count()
-                    myRS.MoveNext()
                     pbBatch.Value = pbBatch.Value + 1
                 Catch ex As Exception
                 End Try
+                myRS.MoveNext()
             End While
             myRS.Close()
             tbTot.Text = ttotts.ToString
             UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTPARTS'", tbTot.Text)
-            tbTotAv.Text = Format((CDbl(tbLabour.Text) + CDbl(tbOver.Text)) / CDbl(tbTot.Text), "#.##")
-            UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", tbTotAv.Text)
+            If ttotts > 0 Then
+                tbTotAv.Text = Format((CDbl(tbLabour.Text) + CDbl(tbOver.Text)) / CDbl(tbTot.Text), "#.##")
+                UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", tbTotAv.Text)
+            End If
 
         Catch ex As Exception
+            s3GBCode.cMsgBoxOK("Ok", ex.Message, "Error", False, False)
         End Try
         Cursor.Current = Cursors.Default
     End Sub
@@ -356,6 +360,7 @@ Partial Public Class frmStockRecordsBAK
                 myRs.MoveNext()
             End While
         End If
+        myRs.Close()
         Cursor.Current = Cursors.Default
     End Sub
 
