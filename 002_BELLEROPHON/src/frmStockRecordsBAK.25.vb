@@ -148,6 +148,7 @@ Partial Public Class frmStockRecordsBAK
             lblResults.Text = "not found."
             lbSearchResults.Items.Clear()
             lbSearchBACK.Items.Clear()
+            rs.Close()
         End If
 
         edgechecks()
@@ -282,6 +283,7 @@ Partial Public Class frmStockRecordsBAK
                             ' Selecting the row raises lvSupps_SelectedIndexChanged, which reloads
                             ' lvSupplierPrices for that supplier. The loop below deletes every
                             ' code then listed there, so this order matters.
+                            lvSupps.SelectedItems.Clear()
                             lvSupps.Items(x).Selected = True
                             For Each li As ListViewItem In lvSupplierPrices.Items
                                 DELETEData("s3STOCKSUPPLIERS", "SYSID=" & li.SubItems(5).Text)
@@ -333,6 +335,7 @@ Partial Public Class frmStockRecordsBAK
                 Loop
                 rs.Close()
             Catch ex As Exception
+                If rs IsNot Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             End Try
         End If
     End Sub
@@ -342,7 +345,8 @@ Partial Public Class frmStockRecordsBAK
 #Region " BOM "
 
     Private Sub btUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUpdate.Click
-        If lvBOM.SelectedItems.Count > 0 And Val(s3GBCode.FixNullInt(tbQTY.Text)) > 0 And cbHand.Text <> "" Then
+        ' A handing not picked from the list gets the same message as a missing selection.
+        If lvBOM.SelectedItems.Count > 0 And Val(s3GBCode.FixNullInt(tbQTY.Text)) > 0 And cbHand.Text <> "" And cbHand.SelectedIndex >= 0 Then
             ' The quantity is written with invariant culture so the SQL always gets "." as the
             ' decimal point.
             UpdateData("s3BILLOFMATERIALS", "bQTY", "SYSID=" & lvBOM.SelectedItems(0).SubItems(3).Text, Val(tbQTY.Text).ToString(System.Globalization.CultureInfo.InvariantCulture))
@@ -380,8 +384,9 @@ Partial Public Class frmStockRecordsBAK
             Dim s As String = tvBom.SelectedNode.Text
             n = InStr(s, " : ")
             n2 = InStr(s, " x ") + 3
+            If n2 = 3 Then n2 = 1
             If n = 0 Then
-                n = Len(tvBom.SelectedNode.Text)
+                n = Len(tvBom.SelectedNode.Text) + 1
             End If
             Dim st As String = Mid(s, n2, n - n2)
             tbCode.Text = Trim(st)
@@ -491,14 +496,24 @@ Partial Public Class frmStockRecordsBAK
     End Sub
 
     ''' <summary>
-    ''' The target's routing is deleted before the source is read, and no transaction covers the
-    ''' delete and the inserts. An error partway leaves the target with only the rows copied so far.
-    ''' An empty source makes MoveFirst raise, so the target ends up with no routing and the error
-    ''' box shows.
+    ''' The source is read before the target's routing is deleted, so a copy onto itself or from a
+    ''' product with no routing leaves the target as it was. No transaction covers the delete and
+    ''' the inserts. An error partway leaves the target with only the rows copied so far.
     ''' </summary>
-    Private Sub CopyRoute(ByVal copyFrom As Long, ByVal copyTo As Long)
+    Private Function CopyRoute(ByVal copyFrom As Long, ByVal copyTo As Long) As Boolean
+        If copyFrom = copyTo Then Return True
         Dim sSQL As String
         Dim rs As Recordset
+        rs = New ADODB.Recordset
+        sSQL = "SELECT * from s3STOCKROUTING where sSTOCKID=" & copyFrom.ToString
+        rs.ActiveConnection = myDad.myConnection
+        rs.Open(sSQL)
+        If rs.EOF Then
+            rs.Close()
+            s3GBCode.cMsgBoxOK("Ok", "Error in route copy", "Error", True, False)
+            Exit Function
+        End If
+
         ' delete old entries for copyTO
         sSQL = "DELETE from s3STOCKROUTING where sstockid=" & copyTo.ToString
         Dim iCmd As OleDb.OleDbCommand = New OleDb.OleDbCommand
@@ -506,11 +521,6 @@ Partial Public Class frmStockRecordsBAK
         iCmd.CommandText = sSQL
         iCmd.ExecuteScalar()
         ' insert new entries
-
-        rs = New ADODB.Recordset
-        sSQL = "SELECT * from s3STOCKROUTING where sSTOCKID=" & copyFrom.ToString
-        rs.ActiveConnection = myDad.myConnection
-        rs.Open(sSQL)
 
         Dim oCmd As OleDb.OleDbCommand
         Dim sins As String
@@ -529,10 +539,16 @@ Partial Public Class frmStockRecordsBAK
                 oCmd.Connection = myDad.myOleConnection
                 oCmd.CommandText = sins
                 oCmd.ExecuteScalar()
+                oCmd.Dispose()
                 rs.MoveNext()
             Loop
+            CopyRoute = True
         Catch ex As Exception
             s3GBCode.cMsgBoxOK("Ok", "Error in route copy", "Error", True, False)
+        Finally
+            If oCmd IsNot Nothing Then oCmd.Dispose()
+            rs.Close()
+            iCmd.Dispose()
         End Try
-    End Sub
+    End Function
 End Class
