@@ -8,11 +8,24 @@ Imports IDAutomation.Windows.Forms.LinearBarcode
 Partial Public Class frmStockRecordsBAK
     Inherits System.Windows.Forms.Form
 
-    Private Sub CopyColours(ByVal copyFrom As Long, ByVal copyTo As Long)
+    Private Function CopyColours(ByVal copyFrom As Long, ByVal copyTo As Long) As Boolean
+        If copyFrom = copyTo Then Return True
         Dim myc As New OleDbCommand
 
-        ' The target's colour and level rows are cleared first so the copy replaces them rather
-        ' than adding to them. These deletes are not undone if the copy below stops part way.
+        ' The source is read through the ADODB connection, while the writes go through the OleDb
+        ' connection. It is read first, so a source with no colours leaves the target as it was.
+        Dim rstColours As New Recordset
+        Dim strsql As String = "SELECT * from s3STOCKCOLOURS where sSTOCKID=" & copyFrom.ToString
+        rstColours.ActiveConnection = myDad.myConnection
+        rstColours.Open(strsql)
+        If rstColours.EOF Then
+            rstColours.Close()
+            cMsgBoxOK("Ok", "Error in colour copy", "Error", True, False)
+            Exit Function
+        End If
+
+        ' The target's colour and level rows are cleared so the copy replaces them rather than
+        ' adding to them. These deletes are not undone if the copy below stops part way.
         Dim sSQL As String = "DELETE from s3STOCKCOLOURS where sstockid = " & copyTo.ToString
         myc.Connection = myDad.myOleConnection
         myc.CommandText = sSQL
@@ -23,19 +36,10 @@ Partial Public Class frmStockRecordsBAK
         myc.CommandText = sSQL
         myc.ExecuteScalar()
 
-
-        ' The source is read through the ADODB connection, while the writes go through the OleDb
-        ' connection.
-        Dim rstColours As New Recordset
-        Dim strsql As String = "SELECT * from s3STOCKCOLOURS where sSTOCKID=" & copyFrom.ToString
-        rstColours.ActiveConnection = myDad.myConnection
-        rstColours.Open(strsql)
         Dim mys3colour As OleDbCommand
         Dim strNewSysId As String
         Dim strNewcolourSQL As String
         Try
-            ' If the source product has no colours, MoveFirst raises an error, which the Catch
-            ' reports as a copy error after the target has already been cleared.
             rstColours.MoveFirst()
             Do While Not rstColours.EOF
                 mys3colour = New OleDbCommand
@@ -64,19 +68,20 @@ Partial Public Class frmStockRecordsBAK
 
                 rstColours.MoveNext()
             Loop
+            CopyColours = True
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error in colour copy", "Error", True, False)
         End Try
+        rstColours.Close()
 
-    End Sub
+    End Function
 
     Private Sub btcop2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btcop2.Click
         ' Single quotes are doubled so the typed code can sit inside the SQL literal. Only a
         ' positive id goes on to the copy.
         Dim rCopyFrom As Long = CInt(ReturnOne("s3STOCKDESCRIPTION", "sSTOCKID", "sOURCODE = '" & tbCop2.Text.Replace("'", "''") & "'"))
         If rCopyFrom > 0 Then
-            CopyRoute(rCopyFrom, iStockSYSCODE)
-            cMsgBoxOK("Ok", "Copied", "Success", False, False)
+            If CopyRoute(rCopyFrom, iStockSYSCODE) Then cMsgBoxOK("Ok", "Copied", "Success", False, False)
             UpdateRouting(iStockSYSCODE)
         Else
             cMsgBoxOK("Ok", "Product to copy from not found", "Error", True, False)
@@ -92,8 +97,7 @@ Partial Public Class frmStockRecordsBAK
     Private Sub btCopy3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCopy3.Click
         Dim rCopyFrom As Long = CInt(ReturnOne("s3STOCKDESCRIPTION", "sSTOCKID", "sOURCODE = '" & tbCopy3.Text.Replace("'", "''") & "'"))
         If rCopyFrom > 0 Then
-            CopyColours(rCopyFrom, iStockSYSCODE)
-            cMsgBoxOK("Ok", "Copied", "Success", False, False)
+            If CopyColours(rCopyFrom, iStockSYSCODE) Then cMsgBoxOK("Ok", "Copied", "Success", False, False)
             UpdateColours(iStockSYSCODE)
         Else
             cMsgBoxOK("Ok", "Product to copy from not found", "Error", True, False)
@@ -230,7 +234,7 @@ Partial Public Class frmStockRecordsBAK
                 End If
             Next
 
-            If iofsel > -1 Then
+            If iofsel > -1 AndAlso lvRanges.SelectedItems.Count > 0 AndAlso lvSupps.SelectedItems.Count > 0 Then
                 'check cost doesn' already exist
                 If GetID("SYSID", "s3STOCKSUPPS", "sSUPPID=" & lvx.Items(iofsel).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID=" & lvRanges.SelectedItems(0).SubItems(4).Text, myDad) = 0 Then
                     Dim sField As String = "sSUPPID"
