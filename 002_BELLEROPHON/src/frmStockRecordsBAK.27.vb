@@ -258,8 +258,8 @@ Partial Public Class frmStockRecordsBAK
                 oRS.Close()
             Catch ex As Exception
                 myCMD.Parameters.Clear()
-                oRS.Close()
-                oColLevSet.Close()
+                If oRS.State <> ADODB.ObjectStateEnum.adStateClosed Then oRS.Close()
+                If oColLevSet.State <> ADODB.ObjectStateEnum.adStateClosed Then oColLevSet.Close()
                 bAllOK = True
                 myErrorList &= "5.Stock Ranges & Supplier Info" & Chr(13) & Chr(10)
             End Try
@@ -590,7 +590,7 @@ Partial Public Class frmStockRecordsBAK
     ''' <summary>
     ''' Only the tab being shown is resized. Each height is the page less its top panel and a
     ''' margin. Example: a 600-high BOM page with a 75-high Panel12 gives a 450-high splitter split
-    ''' at 225.
+    ''' at 225. A height too small for both splitter panels leaves the splitter as it was.
     ''' </summary>
     Private Sub ResizeControls()
         EditBox.Visible = False
@@ -600,14 +600,14 @@ Partial Public Class frmStockRecordsBAK
         If tcStock.SelectedTab Is tpRange Then
             Panel11.Height = tpRange.Height - Panel10.Height - 70
         End If
-        If tcStock.SelectedTab Is tpBOM Then
+        If tcStock.SelectedTab Is tpBOM AndAlso (tpBOM.Height - Panel12.Height - 75) > SplitContainer1.Panel1MinSize + SplitContainer1.Panel2MinSize + SplitContainer1.SplitterWidth Then
             SplitContainer1.Height = (tpBOM.Height - Panel12.Height - 75)
             SplitContainer1.SplitterDistance = SplitContainer1.Height / 2
         End If
         If tcStock.SelectedTab Is tpSuppliers Then
             Panel14.Height = tpSuppliers.Height - Panel13.Height - 70
         End If
-        If tcStock.SelectedTab Is tpRoute Then
+        If tcStock.SelectedTab Is tpRoute AndAlso (tpRoute.Height - 50) > SplitContainer3.Panel1MinSize + SplitContainer3.Panel2MinSize + SplitContainer3.SplitterWidth Then
             SplitContainer3.Height = (tpRoute.Height - 50)
             SplitContainer3.SplitterDistance = SplitContainer3.Height / 2
         End If
@@ -626,6 +626,7 @@ Partial Public Class frmStockRecordsBAK
                 oRS.MoveNext()
             Loop
         End If
+        oRS.Close()
     End Sub
 
     Private Sub btnDelLvlLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelLvlLoc.Click
