@@ -51,6 +51,7 @@ Partial Public Class frmStockRecordsBAK
                         .Items(indx).SubItems(i).Text = itmTEMP
                     Next
 
+                    .Items(indx).Selected = False
                     .Items(indx + 1).Selected = True
                     .Refresh()
                     .Focus()
@@ -68,8 +69,8 @@ Partial Public Class frmStockRecordsBAK
     End Sub
     ''' <summary>
     ''' Writes each route row's position in the list as a zero-based ORDER (first row 0, third row
-    ''' 2). Rows are keyed by the SYSID text in subitem 4. Failures are dropped row by row, so the
-    ''' database order can end up only partly updated.
+    ''' 2). Rows are keyed by the SYSID text in subitem 4. A failure stops the loop and shows an
+    ''' error box, so the database order can end up only partly updated.
     ''' </summary>
     Sub Reorderlist()
 
@@ -86,7 +87,12 @@ Partial Public Class frmStockRecordsBAK
             rtncmd.Parameters.Clear()
             rtncmd.Parameters.AddWithValue("?", lvRoutes.Items(i).SubItems(4).Text)
             rtncmd.Connection = myDad.myOleConnection
-            Try : rtncmd.ExecuteScalar() : Catch ex As Exception : End Try
+            Try
+                rtncmd.ExecuteScalar()
+            Catch ex As Exception
+                s3GBCode.cMsgBoxOK("Ok", "Error Changing Order of Item.", "Error", False, False)
+                Exit For
+            End Try
 
         Next
 
@@ -193,7 +199,7 @@ Partial Public Class frmStockRecordsBAK
             UpdateUserMod()
 
         Catch ex As System.Exception
-
+            s3GBCode.cMsgBoxOK("Ok", "Error Updating the Expiry Date.", "Error", False, False)
         End Try
 
     End Sub
