@@ -118,7 +118,7 @@ Partial Public Class frmStockRecordsBAK
 
                     ' Made-in parts are costed as a share of the sheet or stock they are cut from.
                     ' Other parts are costed from their own range costing rows.
-                    If myOleCon.ExecuteScalar = True Then
+                    If s3GBCode.FixNullBool(myOleCon.ExecuteScalar) = True Then
                         Dim cReader As OleDbDataReader
                         myOleCon.CommandText = "SELECT SMATERIALTYPE, sX, sY FROM S3STOCKSTRUCTURE" & _
                                     " WHERE SSTOCKID = " & myBOM.Items(j)
@@ -158,6 +158,8 @@ Partial Public Class frmStockRecordsBAK
                             ' Opened while cReader is still open, because its SSTOCKID and
                             ' SRANGEID are read from the current row.
                             rsSuppsRanges.Open(mySQL)
+                            costAv = 0
+                            aWorst = 0
                             If rsSuppsRanges.EOF = False Then
                                 sCount = 0
                                 rsSuppsRanges.MoveFirst()
@@ -213,7 +215,7 @@ Partial Public Class frmStockRecordsBAK
                             ' price. For example, 6 / 24 * 10 = 2.5.
                             acb = mySize / rangeSize * costAv
                             runningTotal = runningTotal + acb
-                            s3GBCode.cMsgBoxOK("OK", "Cost of " & s3GBCode.GetText("SSHORTDESC", "S3STOCKDESCRIPTION", "SSTOCKID = " & myBOM.Items(j), myDad) & " in " & s3GBCode.GetText("CNAME", "S3COLOURS", "SYSID = " & mybelcolourRS.Fields("SCOLOURID").Value, myDad) & " range " & s3GBCode.GetText("RRANGENAME", "S3RANGES", "SYSID = " & rsRanges.Fields("SRANGEID").Value, myDad) & " is " & acb, "", False, True)
+                            s3GBCode.cMsgBoxOK("OK", "Cost of " & s3GBCode.GetText("SSHORTDESC", "S3STOCKDESCRIPTION", "SSTOCKID = " & myBOM.Items(j), myDad) & " in " & s3GBCode.GetText("CNAME", "S3COLOURS", "SYSID = " & mybelcolourRS.Fields("SCOLOURID").Value, myDad) & " range " & s3GBCode.GetText("RRANGENAME", "S3RANGES", "SYSID = " & cReader("SRANGEID"), myDad) & " is " & acb, "", False, True)
                             rsSuppsRanges.Close()
                         End If
                         cReader.Close()
@@ -223,6 +225,8 @@ Partial Public Class frmStockRecordsBAK
                         ' forward-only cursor reports -1.
                         rsRanges.Open(mySQL, myDad.myConnection, 1, -1)
                         aavg = 0
+                        abest = 0
+                        aWorst = 0
                         If rsRanges.EOF = False Then
                             rsRanges.MoveFirst()
                             ' With a single range, the supplier price for that range is the part's
@@ -233,8 +237,10 @@ Partial Public Class frmStockRecordsBAK
 
                                 rsSuppsRanges.Open(mySQL, myDad.myConnection, 1, -1)
                                 mySQL = "SELECT (s3STOCKSUPPLIERS.sRETAILCOST + s3STOCKSUPPLIERS.sCOMMCOST)/2 AS COST FROM s3STOCKSUPPLIERS "
-                                mySQL = mySQL & "WHERE sSUPPLIERID = " & rsSuppsRanges.Fields("SSUPPID").Value & " AND " & _
-                                                 "SRANGECOSTID = " & rsRanges.Fields("SYSID").Value
+                                If rsSuppsRanges.EOF = False Then
+                                    mySQL = mySQL & "WHERE sSUPPLIERID = " & rsSuppsRanges.Fields("SSUPPID").Value & " AND " & _
+                                                     "SRANGECOSTID = " & rsRanges.Fields("SYSID").Value
+                                End If
                                 thisRangeAverage = 0
                                 ' One supplier gives its price directly. With several suppliers,
                                 ' getMy works out the average, best or worst across them.
@@ -243,11 +249,11 @@ Partial Public Class frmStockRecordsBAK
                                     thisRangeAverage = myOleCon.ExecuteScalar
                                     Select Case costType
                                         Case "Best"
-                                            If thisRangeAverage > abest Then thisRangeAverage = abest
+                                            If abest = 0 Or thisRangeAverage < abest Then abest = thisRangeAverage
                                         Case "Worst"
                                             If thisRangeAverage < aWorst Then thisRangeAverage = aWorst
                                     End Select
-                                Else
+                                ElseIf rsSuppsRanges.RecordCount > 1 Then
                                     rsSuppsRanges.MoveFirst()
                                     Do While rsSuppsRanges.EOF = False
                                         Select Case costType
@@ -286,7 +292,7 @@ Partial Public Class frmStockRecordsBAK
                                         thisRangeAverage = myOleCon.ExecuteScalar
                                         Select Case costType
                                             Case "Best"
-                                                If thisRangeAverage < abest Then abest = thisRangeAverage
+                                                If abest = 0 Or thisRangeAverage < abest Then abest = thisRangeAverage
                                             Case "Worst"
                                                 If thisRangeAverage > aWorst Then aWorst = thisRangeAverage
                                         End Select
@@ -295,13 +301,13 @@ Partial Public Class frmStockRecordsBAK
                                             Case "Average"
                                                 thisRangeAverage = getMy(CInt(myBOM.Items(j)), rsRanges.Fields("SRANGEID").Value, costType)
                                             Case "Best"
-                                                abest = getMy(CInt(myBOM.Items(j)), rsRanges.Fields("SRANGEID").Value, costType)
-                                                ' A zero thisRangeAverage counts as "nothing yet",
+                                                thisRangeAverage = getMy(CInt(myBOM.Items(j)), rsRanges.Fields("SRANGEID").Value, costType)
+                                                ' A zero abest counts as "nothing yet",
                                                 ' so the first result is always taken.
-                                                If thisRangeAverage = 0 Or thisRangeAverage > abest Then thisRangeAverage = abest
+                                                If abest = 0 Or thisRangeAverage < abest Then abest = thisRangeAverage
                                             Case "Worst"
-                                                aWorst = getMy(CInt(myBOM.Items(j)), rsRanges.Fields("SRANGEID").Value, costType)
-                                                If thisRangeAverage < aWorst Then thisRangeAverage = aWorst
+                                                thisRangeAverage = getMy(CInt(myBOM.Items(j)), rsRanges.Fields("SRANGEID").Value, costType)
+                                                If thisRangeAverage > aWorst Then aWorst = thisRangeAverage
                                         End Select
                                     End If
                                     rsSuppsRanges.Close()
@@ -328,6 +334,7 @@ Partial Public Class frmStockRecordsBAK
                 If MsgBox("Cost of " & s3GBCode.GetText("CNAME", "S3COLOURS", "SYSID = " & mybelcolourRS.Fields("SCOLOURID").Value, myDad) & " is " & runningTotal, MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then
                     mybelcolourRS.MoveNext()
                 Else
+                    mybelcolourRS.Close()
                     Exit Function
                 End If
             Loop
@@ -338,8 +345,8 @@ Partial Public Class frmStockRecordsBAK
 
     ''' <summary>
     ''' Returns the average, lowest or highest supplier price for stockID in rangeID, across all its
-    ''' range costing rows. It gives a result only when more than one supplier is linked. Otherwise
-    ''' it returns 0.
+    ''' range costing rows. It gives a result only when a supplier is linked. Otherwise it returns
+    ''' 0.
     ''' </summary>
     Public Function getMy(ByVal stockID As Integer, ByVal rangeID As Integer, ByVal returnType As String) As Double
         Dim myOleCon As New OleDbCommand
@@ -378,7 +385,7 @@ Partial Public Class frmStockRecordsBAK
                                             ") AND (S3STOCKSUPPS.sRANGEID = " & rangeID & ")"
         rsSuppsRanges.Open(mySQL, myDad.myConnection, 1, -1)
         suppCount = 0
-        If rsSuppsRanges.RecordCount > 1 Then
+        If rsSuppsRanges.RecordCount > 0 Then
             rsSuppsRanges.MoveFirst()
             Do While rsSuppsRanges.EOF = False
                 suppCount = suppCount + 1
@@ -411,6 +418,8 @@ Partial Public Class frmStockRecordsBAK
             Dim aacost As Double = s3GBCode.FixNullDbl(myOleCon.ExecuteScalar)
             getMy = aacost
             Exit Function
+        Else
+            rsSuppsRanges.Close()
         End If
     End Function
 
