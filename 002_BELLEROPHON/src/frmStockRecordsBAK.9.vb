@@ -55,8 +55,8 @@ Partial Public Class frmStockRecordsBAK
             Label76.Text = "Ret Cost " & sCurr
             Label78.Text = "Com Cost " & sCurr
 
-            lvSupplierPrices.Columns(2).Text = "Ret Cost" & sCurr
-            lvSupplierPrices.Columns(3).Text = "Com Cost" & sCurr
+            lvSupplierPrices.Columns(2).Text = "Ret Cost " & sCurr
+            lvSupplierPrices.Columns(3).Text = "Com Cost " & sCurr
 
         Catch ex As Exception
         End Try
@@ -140,6 +140,7 @@ Partial Public Class frmStockRecordsBAK
 
         sender.forecolor = Color.FromArgb(tAlpha, tRed, tGreen, tBlue)
         sender.ImageIndex = 1
+        fSwapDimFont = CType(sender, Label).Font
         sender.Font = New Font(CType(sender, Label).Font, FontStyle.Bold)
     End Sub
 
@@ -149,8 +150,16 @@ Partial Public Class frmStockRecordsBAK
         sender.forecolor = cSwapForeColour
         sender.BorderStyle = BorderStyle.None
         sender.imageindex = -1
-        sender.Font = New Font(CType(sender, Label).Font, FontStyle.Regular)
+        Dim boldFont As Font = CType(sender, Label).Font
+        If fSwapDimFont IsNot Nothing AndAlso boldFont IsNot fSwapDimFont Then
+            sender.Font = fSwapDimFont
+            boldFont.Dispose()
+        Else
+            sender.Font = New Font(CType(sender, Label).Font, FontStyle.Regular)
+        End If
     End Sub
+
+    Private fSwapDimFont As Font
 
     ''' <summary>
     ''' Scales each part outline so its longer side fills three quarters of the preview box, then
@@ -288,8 +297,8 @@ Partial Public Class frmStockRecordsBAK
     ''' <summary>
     ''' Builds the table and column names from strType. For "EDGE" it reads sSYSSTOCKEDGE from
     ''' agSTOCKEDGE where sEDGEDEFAULT is 'TRUE'. ExecuteScalar gives the first column of the first
-    ''' row, so if several rows are marked default only one is used. With no row it yields Nothing.
-    ''' Any error is swallowed and "" is returned.
+    ''' row, so if several rows are marked default only one is used. With no row, or on any
+    ''' swallowed error, the bare word null is returned.
     ''' </summary>
     Private Function getDefaultType(ByVal strType As String) As String
         Dim myCommand As New OleDbCommand, myReturn As String = ""
@@ -303,6 +312,7 @@ Partial Public Class frmStockRecordsBAK
             myReturn = myCommand.ExecuteScalar
         Catch ex As Exception
         End Try
+        If String.IsNullOrEmpty(myReturn) Then myReturn = "null"
         Return myReturn
     End Function
 
