@@ -417,7 +417,7 @@ Partial Public Class frmStockRecordsNew
                                 AddRangeInfoToProd(strPrice.ToString, lngStockID.ToString, CStr(iRangeID), "0", bMadeIn, strCode, strDesc)
                                 ' Status is overwritten for each ticked range, so the row ends up
                                 ' showing the result of the last range processed.
-                                repForRangesCopyByFileGrid.View.SetRowCellValue(iRow, "Status", "Ranges Added.")
+                                repForRangesCopyByFileGrid.View.SetRowCellValue(iRow, "Status", If(CheckRangeExists(lngStockID.ToString, CStr(iRangeID)), "Ranges Added.", "Copy Error."))
                             Catch ex As Exception
                                 repForRangesCopyByFileGrid.View.SetRowCellValue(iRow, "Status", "Copy Error.")
                             End Try

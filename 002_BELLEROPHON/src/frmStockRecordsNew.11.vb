@@ -81,7 +81,9 @@ Partial Public Class frmStockRecordsNew
                                         sListPrice = FixNull(grdViewRangesPopup.GetRowCellValue(iCount, "List Price"))
                                         If sListPrice = "" Then sListPrice = "0"
                                         AddRangeInfoToProd(sListPrice.ToString, rsProds("sSTOCKID").Value.ToString, iRangeID, "0", rsProds("sMADEIN").Value, rsProds("sOURCODE").Value, rsProds("sSHORTDESC").Value)
-                                        sOLIST &= rsProds("sOURCODE").Value.ToString & ","
+                                        If CheckRangeExists(rsProds("sSTOCKID").Value.ToString, iRangeID) = True Then
+                                            sOLIST &= rsProds("sOURCODE").Value.ToString & ","
+                                        End If
                                     End If
                                 Else
                                     DeleteRangeInfoFromProd(rsProds("sSTOCKID").Value.ToString, iRangeID)
@@ -212,10 +214,11 @@ Partial Public Class frmStockRecordsNew
             End If
 
             ' add range level
-            frmRanges.AddRangeLevels(recordID.ToString, myRangeID)
+            frmRanges.AddRangeLevels(myStockID, myRangeID)
 
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error adding range.", "Error", False, False)
+            DeleteRangeInfoFromProd(myStockID, myRangeID)
         End Try
     End Sub
 
