@@ -68,11 +68,13 @@ Partial Public Class frmStockRecordsNew
             Try
                 myCommand.ExecuteScalar()
                 ' This runs only once the UPDATE has returned. If it throws, the error is
-                ' swallowed and bAutoUpdate keeps its old value, though the box stays as the user
-                ' left it.
+                ' reported and bAutoUpdate keeps its old value, and the box is set back to match it.
                 Me.bAutoUpdate = Me.chAutoSave.Checked
             Catch ex As Exception
-
+                Me.bLoading = True
+                Me.chAutoSave.Checked = Me.bAutoUpdate
+                Me.bLoading = False
+                cMsgBoxOK("Ok", ex.Message, "Error", False, False)
             End Try
         End If
     End Sub
@@ -111,6 +113,7 @@ Partial Public Class frmStockRecordsNew
             iCheckLevels(2) = FixNullInt(da.Item("iRANGEMAXLVL"))
             iCheckLevels(3) = FixNullInt(da.Item("iRANGEMINLVL"))
         End While
+        da.Close()
         Return iCheckLevels
     End Function
 
@@ -128,6 +131,7 @@ Partial Public Class frmStockRecordsNew
         While myReader.Read
             repForRBCBRangeCatalogue.Items.Add(myReader("RDESCRIPTION").ToString)
         End While
+        myReader.Close()
     End Sub
     Public Sub getRanges()
         '09/03/06 have added the option of selecting ranges based on the pricing list that is chosen in the rbCBRangeCatalogue
@@ -165,7 +169,7 @@ Partial Public Class frmStockRecordsNew
 
         ' When no catalogue is chosen, fromString is empty, so every available range for this
         ' stock record is listed.
-        sQueryString = "SELECT b.[rRANGENAME] as [RANGE] FROM s3STOCKRANGECOSTING a INNER JOIN s3RANGES b ON b.SYSID=a.sRANGEID where sSTOCKID=" & recordID & "AND b.rAVAILABLE='TRUE' " & fromString & " ORDER BY b.rRANGENAME"
+        sQueryString = "SELECT b.[rRANGENAME] as [RANGE] FROM s3STOCKRANGECOSTING a INNER JOIN s3RANGES b ON b.SYSID=a.sRANGEID where sSTOCKID=" & recordID & " AND b.rAVAILABLE='TRUE' " & fromString & " ORDER BY b.rRANGENAME"
         dAdapt = New OleDbDataAdapter(sQueryString, myDad.myOleConnection)
 
         ' add the check column and the list price column to the table
@@ -177,6 +181,8 @@ Partial Public Class frmStockRecordsNew
         grdViewRangesPopup.Columns.Clear()
         ' call the data adapter here
         dAdapt.Fill(dTable)
+        grdCRangesPopup.DataSource = dTable
+        grdViewRangesPopup.PopulateColumns()
 
         If Me.grdViewRangesPopup.Columns.Count > 1 Then
             'sets the width of checkbox bar to auto size
