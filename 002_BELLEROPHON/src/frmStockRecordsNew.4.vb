@@ -447,7 +447,7 @@ Partial Public Class frmStockRecordsNew
                 setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, True)
             ElseIf chTabDone.CheckState = CheckState.Unchecked Then
                 rbPgDetails.SelectedPage.Image = ImageCollection1.Images.Item(0)
-                setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, True)
+                setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, False)
             End If
             ' bLoading is raised while the stored flags are reloaded, so check boxes changed by
             ' getScreenStatus do not run these handlers again and write back to the database.
@@ -464,7 +464,7 @@ Partial Public Class frmStockRecordsNew
                 setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, False)
             ElseIf chSetTabNotDone.CheckState = CheckState.Unchecked Then
                 rbPgDetails.SelectedPage.Image = ImageCollection1.Images.Item(1)
-                setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, False)
+                setScreenStatus(rbPgDetails.SelectedPage.Name, recordID, True)
             End If
             bLoading = True
             getScreenStatus(recordID)
