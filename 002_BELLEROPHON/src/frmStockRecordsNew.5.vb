@@ -73,14 +73,14 @@ Partial Public Class frmStockRecordsNew
         If chLBSearchBy.CheckedItems.Count > 0 Then
             If bPublished = True Then
                 ' CStr(True) gives "True", so published items are matched on that text.
-                myFilters = " WHERE " + myFilters + " AND s3STOCKDESCRIPTION.sPUBLISH = '" + CStr(bPublished) + "'"
+                myFilters = " WHERE (" + myFilters + ") AND s3STOCKDESCRIPTION.sPUBLISH = '" + CStr(bPublished) + "'"
             Else : myFilters = " WHERE " + myFilters
             End If
         End If
 
         If cboxProdTypeSearch.Text <> "" Then
             ' The chosen product type is matched by its SYSID, looked up from its description.
-            myFilters = myFilters + " AND  SSTOCKTYPE = " + CStr(GetID("SYSID", "S3STOCKTYPES", "STYPEDESC = '" + Replace(cboxProdTypeSearch.Text, "'", "''") + "'", myDad))
+            myFilters = myFilters + If(myFilters = "", " WHERE ", " AND ") + " SSTOCKTYPE = " + CStr(GetID("SYSID", "S3STOCKTYPES", "STYPEDESC = '" + Replace(cboxProdTypeSearch.Text, "'", "''") + "'", myDad))
         End If
 
         Return myFilters
@@ -173,6 +173,9 @@ Partial Public Class frmStockRecordsNew
         If txtRecInfo.Text = "PLEASE SAVE YOUR UPDATE" Then
             If cMsgBox("Update", "Exit", "Do you wish to save your changes before exiting?", "Update Made", False, False) = MsgBoxResult.Ok Then
                 btnUpdate.PerformClick()
+                If txtRecInfo.Text = "PLEASE SAVE YOUR UPDATE" Then
+                    e.Cancel = True
+                End If
             End If
         End If
     End Sub
@@ -214,7 +217,7 @@ Partial Public Class frmStockRecordsNew
                 Me.arRecords(currStockIndex) = nextID
                 getRecord(nextID)
             Else 'we are on the last record.
-                mysql = "SELECT TOP(1) SSTOCKID FROM S3STOCKDESCRIPTION"
+                mysql = "SELECT TOP(1) SSTOCKID FROM S3STOCKDESCRIPTION ORDER BY SSTOCKID"
                 cmd.CommandText = mysql
                 nextID = FixNullInt(cmd.ExecuteScalar)
                 currStockIndex += 1
@@ -378,6 +381,7 @@ Partial Public Class frmStockRecordsNew
                 myCmd.ExecuteScalar()
             Catch ex As Exception
                 cMsgBoxOK("OK", "Error replacing BOM item.", "Error", True, True)
+                stockCode = ""
             End Try
         End If
         ' An empty string means this item held no such component, so the caller can tell which
@@ -436,7 +440,7 @@ Partial Public Class frmStockRecordsNew
 
         For myRowR = 0 To grdViewRangesPopup.RowCount - 1
             myRow = grdViewRangesPopup.GetDataRow(myRowR)
-            myRangeName = ""
+            myRangeName = Convert.ToString(myRow("Range"))
             myRangeID = 0
 
             myRangeID = GetID("SYSID", "S3RANGES", "RRANGENAME = '" & Replace(Convert.ToString(myRow("Range")), "'", "''") & "'", myDad)
@@ -469,8 +473,8 @@ Partial Public Class frmStockRecordsNew
                     End If
 
                     ' addSub is spliced in as the SQL operator, so "+" with a change of 25 gives
-                    ' "field=field+25" on that one costing row.
-                    mySQL = "UPDATE s3STOCKRANGECOSTING SET " + myField + "=" + myField + addSub + myLiftPerc.ToString + " WHERE  SYSID=" + CType(rs.Fields("SYSID").Value, Object).ToString
+                    ' "field=field+(25)" on that one costing row.
+                    mySQL = "UPDATE s3STOCKRANGECOSTING SET " + myField + "=" + myField + addSub + "(" + myLiftPerc.ToString(System.Globalization.CultureInfo.InvariantCulture) + ") WHERE  SYSID=" + CType(rs.Fields("SYSID").Value, Object).ToString
 
                     myCmd.Connection = myDad.myOleConnection
                     myCmd.CommandText = mySQL
