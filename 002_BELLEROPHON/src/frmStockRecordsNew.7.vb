@@ -109,6 +109,12 @@ Partial Public Class frmStockRecordsNew
             Else
                 updateSearch = criteria
             End If
+        ElseIf Not criteria = "" Then
+            If Not updateSearch = "" Then
+                updateSearch &= " AND " & criteria
+            Else
+                updateSearch = criteria
+            End If
         End If
 
         If brBOMX.EditValue = 0 Then
@@ -246,7 +252,7 @@ Partial Public Class frmStockRecordsNew
                                 End If
                             Next
 
-                            bomList = bomList.Remove(bomList.Length - 2, 2)
+                            If Not bomList = "" Then bomList = bomList.Remove(bomList.Length - 2, 2)
                             rbStockSearch.EditValue = ""
                             rbRepBOMComp.EditValue = ""
                             rbBOMCompSearch.EditValue = ""
