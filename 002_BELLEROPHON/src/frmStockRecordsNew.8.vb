@@ -215,8 +215,11 @@ Partial Public Class frmStockRecordsNew
                             If myPopulateColourID > 0 Then
                                 If bDelProds = False Then
                                     If CheckColourExists(myADORecordSet.Fields("sSTOCKID").Value.ToString, "" & myPopulateColourID & "") = False Then
-                                        Call AddColourInfoToProd(myADORecordSet.Fields("sSTOCKID").Value.ToString, "" & myPopulateColourID & "")
-                                        myCopyProdStr &= myADORecordSet.Fields("sOURCODE").Value.ToString & ","
+                                        Try
+                                            Call AddColourInfoToProd(myADORecordSet.Fields("sSTOCKID").Value.ToString, "" & myPopulateColourID & "")
+                                            myCopyProdStr &= myADORecordSet.Fields("sOURCODE").Value.ToString & ","
+                                        Catch ex As Exception
+                                        End Try
                                     End If
                                 Else
                                     Call DeleteColourInfoFromProd(myADORecordSet.Fields("sSTOCKID").Value.ToString, "" & myPopulateColourID & "")
@@ -278,6 +281,7 @@ Partial Public Class frmStockRecordsNew
 
         Catch ex As Exception
             Call cMsgBoxOK("Ok", "Error adding colour.", "Error", False, False)
+            Throw
         End Try
     End Sub
 
@@ -312,8 +316,8 @@ Partial Public Class frmStockRecordsNew
             If Not myProdID = Nothing Then
                 For ChildCount As Integer = 0 To grdViewColoursPopup.RowCount - 1
 
-                    Dim theRow As DataRow = grdViewRangesPopup.GetDataRow(ChildCount)
-                    myColourID = GetID("SYSID", "s3COLOURS", " CNAME= '" & Replace(theRow(0).ToString, "'", "''") & "'", myDad)
+                    Dim theRow As DataRow = grdViewColoursPopup.GetDataRow(ChildCount)
+                    myColourID = GetID("SYSID", "s3COLOURS", " CNAME= '" & Replace(theRow("COLOUR").ToString, "'", "''") & "'", myDad)
 
                     If bDelColours = False Then
                         If Not CheckColourExists(myProdID.ToString, "" & myColourID & "") Then
@@ -502,9 +506,10 @@ Partial Public Class frmStockRecordsNew
                         If bCodeChanged = True Then
                             bCodeChanged = False
                             Dim theRow As DataRow = grdViewStockSearch.GetDataRow(grdViewStockSearch.FocusedRowHandle)
-                            theRow(0) = txtStockCode.Text
+                            If theRow IsNot Nothing Then theRow(0) = txtStockCode.Text
                         End If
                     Catch ex As Exception
+                        cMsgBoxOK("OK", "The changes could not be saved.", "Error", True, True)
 
                     End Try
                 Else
@@ -517,6 +522,7 @@ Partial Public Class frmStockRecordsNew
                 Try
                     updateCmd.ExecuteScalar()
                 Catch ex As Exception
+                    cMsgBoxOK("OK", "The changes could not be saved.", "Error", True, True)
 
                 End Try
             End If
