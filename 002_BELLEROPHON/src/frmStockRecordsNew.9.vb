@@ -88,12 +88,21 @@ Partial Public Class frmStockRecordsNew
         If bError = False Then
             'now stock availability
             'STANDARD STOCK : 1       CUSTOM WORK : 2
-            sSql = "INSERT INTO agSTOCKAVAILABILITY SELECT " & s3GBCode.GetNewSeed(myDad) & "," & myNewID & ",STOCKTYPE FROM agSTOCKAVAILABILITY WHERE STOCKID = " & recordID.ToString
-            oCom.CommandText = sSql
             Try
-                oCom.ExecuteScalar()
-            Catch ex As Exception
+                Dim avCmd As New Command
+                avCmd.ActiveConnection = myDad.myConnection
+                avCmd.CommandText = "SELECT STOCKTYPE FROM agSTOCKAVAILABILITY WHERE STOCKID = ?"
+                avCmd.Parameters.Append(avCmd.CreateParameter("STOCKID", DataTypeEnum.adInteger, ParameterDirectionEnum.adParamInput, 4, recordID))
+                myRs.Open(avCmd, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
+                Do While myRs.EOF = False
+                    sSql = "INSERT INTO agSTOCKAVAILABILITY SELECT " & s3GBCode.GetNewSeed(myDad) & "," & myNewID & ",STOCKTYPE FROM agSTOCKAVAILABILITY WHERE STOCKID = " & recordID.ToString & " AND STOCKTYPE = " & myRs.Fields("STOCKTYPE").Value.ToString
+                    oCom.CommandText = sSql
+                    oCom.ExecuteScalar()
+                    myRs.MoveNext()
+                Loop
                 myRs.Close()
+            Catch ex As Exception
+                If myRs.State <> ObjectStateEnum.adStateClosed Then myRs.Close()
                 bErrorOccurred = True
                 sEr = sEr & "1.Stock Category" & vbCrLf
             End Try
@@ -279,8 +288,9 @@ Partial Public Class frmStockRecordsNew
                 Loop
                 myRs.Close()
             Catch ex As Exception
-                ' The error can come from either loop, so both recordsets are closed here.
-                myRs.Close() : myrs1.Close()
+                ' The error can come from either loop, so whichever recordsets are still open are closed here.
+                If myRs.State <> ObjectStateEnum.adStateClosed Then myRs.Close()
+                If myrs1.State <> ObjectStateEnum.adStateClosed Then myrs1.Close()
                 bErrorOccurred = True
                 sEr = sEr & "5.Stock Ranges & Supplier Info" & vbCrLf
             End Try
@@ -378,9 +388,10 @@ Partial Public Class frmStockRecordsNew
             'then copy structure
             Try
                 ' Structure is copied last, after all the rows above exist for the new ID.
-                bErrorOccurred = copyStructure(recordID, CInt(myNewID), True)
+                bErrorOccurred = copyStructure(recordID, CInt(myNewID), True) Or bErrorOccurred
             Catch ex As Exception
-
+                bErrorOccurred = True
+                sEr = sEr & "9.Structure Info" & vbCrLf
             End Try
             If bErrorOccurred = False Then
                 If bBulkCopy = False Then

@@ -37,6 +37,7 @@ Namespace ADODB
     End Enum
 
     Public Enum DataTypeEnum
+        adInteger = 3
         adVarChar = 200
         adVarWChar = 202
     End Enum
