@@ -81,7 +81,7 @@ Partial Public Class frmStockRecordsNew
         Catch excep As Exception
 
         End Try
-        RS.Close()
+        If RS.State = ADODB.ObjectStateEnum.adStateOpen Then RS.Close()
         bLoading = False
     End Sub
 
@@ -92,7 +92,7 @@ Partial Public Class frmStockRecordsNew
             For index1 As Integer = 0 To chLBCatalogues.CheckedItems.Count - 1
                 ' "UN/CHECK ALL" is a control entry added ahead of the catalogue names, not a
                 ' catalogue of its own.
-                If chLBCatalogues.CheckedItems(0).ToString <> "UN/CHECK ALL" Then
+                If chLBCatalogues.CheckedItems(index1).ToString <> "UN/CHECK ALL" Then
                     ' Each checked name is turned into its SYSID, giving a comma list for an IN
                     ' clause.
                     getCatalogues = getCatalogues & s3GBCode.GetID("SYSID", "s3RANGECATTYPES", "RDESCRIPTION = '" & chLBCatalogues.CheckedItems(index1).ToString.Replace("'", "''") & "'", myDad) & ","
