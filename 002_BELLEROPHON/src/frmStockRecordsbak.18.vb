@@ -8,8 +8,12 @@ Partial Public Class frmStockRecordsBAK
             If cMsgBox("Yes", "No", "This will also Remove any Associated Supplier Information. Are you sure you want to Remove the ticked Ranges?", "Confirm Removal", False, False) = 1 Then
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim cnt As Integer = 0
+                Dim bFailed As Boolean = False
+                Dim trans As OleDbTransaction = Nothing
                 Try
                     Dim cmd As New OleDbCommand
+                    trans = myDad.myOleConnection.BeginTransaction()
+                    cmd.Transaction = trans
                     For cnt = 0 To lvRanges.Items.Count - 1
                         If lvRanges.Items(cnt).Checked Then
 
@@ -30,13 +34,23 @@ Partial Public Class frmStockRecordsBAK
                             cmd.ExecuteScalar()
                         End If
                     Next
+                    trans.Commit()
                 Catch
+                    bFailed = True
+                    If trans IsNot Nothing Then
+                        Try
+                            trans.Rollback()
+                        Catch
+                        End Try
+                    End If
                     cMsgBoxOK("Ok", "There was an Error Removing the selected Ranges.", "Error", False, False)
                 End Try
                 UpdateRANGES(iStockSYSCODE)
                 UpdateUserMod()
                 Windows.Forms.Cursor.Current = Cursors.Default
-                cMsgBoxOK("Ok", "The ticked Ranges were Removed.", "Delete Confirmed", False, False)
+                If Not bFailed Then
+                    cMsgBoxOK("Ok", "The ticked Ranges were Removed.", "Delete Confirmed", False, False)
+                End If
             End If
             iTimeOut = iTimeOutInterval
         End If
@@ -137,6 +151,9 @@ Partial Public Class frmStockRecordsBAK
                     End If
 
                 Catch exx As Exception
+                    If (rsspp.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsspp.Close()
+                    If (rsSUPPS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsSUPPS.Close()
+                    If (rsINSERT.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsINSERT.Close()
                     cMsgBoxOK("Ok", "There was an Error in Adding the Ranges from the Product.", "Error", False, False)
                 End Try
                 rs.Close()
@@ -159,8 +176,10 @@ Partial Public Class frmStockRecordsBAK
             Next
 
             Dim cmd As New OleDbCommand
+            Dim trans As OleDbTransaction = myDad.myOleConnection.BeginTransaction()
             cmd.CommandText = "DELETE FROM s3STOCKRANGECOSTING WHERE sSTOCKID=" & iStockSYSCODE.ToString
             cmd.Connection = myDad.myOleConnection
+            cmd.Transaction = trans
             Try
                 cmd.ExecuteScalar()
             Catch ex As Exception
@@ -171,16 +190,22 @@ Partial Public Class frmStockRecordsBAK
             cmd.Dispose()
 
             Dim cmd2 As New OleDbCommand
+            Dim bRolledBack As Boolean = False
             For cnt = 0 To lvRanges.Items.Count - 1
-                cmd2.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(cnt).SubItems(3).Text & "," & lvRanges.Items(cnt).SubItems(1).Text & "," & lvRanges.Items(cnt).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(cnt).SubItems(5).Text & ",'" & Format(CDate(lvRanges.Items(cnt).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(cnt).SubItems(7).Text & "," & lvRanges.Items(cnt).SubItems(4).Text & ")"
-                cmd2.Connection = myDad.myOleConnection
                 Try
+                    cmd2.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(cnt).SubItems(3).Text & "," & lvRanges.Items(cnt).SubItems(1).Text & "," & lvRanges.Items(cnt).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(cnt).SubItems(5).Text & ",'" & Format(CDate(lvRanges.Items(cnt).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(cnt).SubItems(7).Text & "," & lvRanges.Items(cnt).SubItems(4).Text & ")"
+                    cmd2.Connection = myDad.myOleConnection
+                    cmd2.Transaction = trans
                     cmd2.ExecuteScalar()
                 Catch ex As Exception
                     cMsgBox("Ok", "Cancel", ex.ToString, "Problem in delete X1254635386", False, False)
+                    trans.Rollback()
+                    bRolledBack = True
+                    Exit For
                 End Try
             Next
-            cmd.Dispose()
+            If Not bRolledBack Then trans.Commit()
+            cmd2.Dispose()
             UpdateRANGES(iStockSYSCODE)
             Windows.Forms.Cursor.Current = Cursors.Default
         End If
