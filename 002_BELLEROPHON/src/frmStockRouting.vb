@@ -98,18 +98,16 @@ Public Class frmStockRouting
             myDS.Tables.Add(myDT_ANA2)
             myDS.Tables.Add(myDT_ANA3)
 
-            ' With the default constraints this relation requires every TBLtypes.RouteSys to exist
-            ' in TBLroutes. A type whose route stage has no machine group is dropped by the inner
-            ' join, so adding the relation throws, the empty Catch swallows it and the catalogue
-            ' grid stays unbound.
-            myDS.Relations.Add(New DataRelation("grouping", myDS.Tables("TBLroutes").Columns("SYSID"), myDS.Tables("TBLtypes").Columns("RouteSys")))
+            ' The relation is created without constraints, so a type whose route stage has no
+            ' machine group (dropped by the inner join) does not stop the catalogue grid binding.
+            myDS.Relations.Add(New DataRelation("grouping", myDS.Tables("TBLroutes").Columns("SYSID"), myDS.Tables("TBLtypes").Columns("RouteSys"), False))
 
             Me.grdRouting2.DataSource = myDT_ANA2
 
             Me.grdViewRouting2.Columns("SYSID").Visible = False
             Me.grdViewRouting2.Columns("rGROUPID").Visible = False
         Catch ex As Exception
-
+            cMsgBoxOK("OK", "Error loading route stages.", "Error", True, True)
         End Try
 
         ' The filter is lifted so RowCount counts every row, not only the visible ones, then put
@@ -322,6 +320,7 @@ Public Class frmStockRouting
 
     Private Sub btnAddItemRoute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRouteAddItemRoute.Click
         If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) = False Then Exit Sub
+        If grdViewRouting2.GetDataRow(grdViewRouting2.FocusedRowHandle) Is Nothing Then Exit Sub
         ' A stage already assigned is not added again, and no message is shown.
         If checkRoute() Then
 
@@ -335,7 +334,7 @@ Public Class frmStockRouting
             Dim selectedRow As DataRow = grdViewRouting2.GetDataRow(grdViewRouting2.FocusedRowHandle)
 
             ' The time is stored to the minute; the new SYSID comes from GetNewSeed.
-            myCommand.CommandText = "INSERT INTO s3STOCKROUTING (sSTOCKID,sSTAGE,sTIME,SYSID) VALUES (" & CStr(frmStock.recordID) & ",'" & selectedRow("SYSID") & "','" & Format(Now, "MM/dd/yyyy HH:mm") & "'," & GetNewSeed(myDad).ToString & ")"
+            myCommand.CommandText = "INSERT INTO s3STOCKROUTING (sSTOCKID,sSTAGE,sTIME,SYSID,[ORDER]) SELECT " & CStr(frmStock.recordID) & ",'" & selectedRow("SYSID") & "','" & Format(Now, "MM/dd/yyyy HH:mm") & "'," & GetNewSeed(myDad).ToString & ",COALESCE(MAX([ORDER]),-1)+1 FROM s3STOCKROUTING WHERE sSTOCKID = " & CStr(frmStock.recordID)
             Try
                 myCommand.ExecuteScalar()
 
@@ -343,8 +342,8 @@ Public Class frmStockRouting
 
                 frmStock.updateMade()
 
-                ' Positions are written by SYSID from the reloaded grid order, so the new row's
-                ' place depends on where the database sorts its unset ORDER.
+                ' Positions are written by SYSID from the reloaded grid order; the new row was
+                ' inserted with an ORDER after the existing ones, so it comes last.
                 For currRow = 0 To grdViewRouting.RowCount - 1
                     Dim myCurrentDataRow As DataRow = grdViewRouting.GetDataRow(currRow)
                     stockRoutingID = myCurrentDataRow("ID")
@@ -399,11 +398,11 @@ Public Class frmStockRouting
         rsADO.ActiveConnection = myDad.myConnection
         rsADO.Open(mySQL)
         Try
-            rsADO.MoveFirst()
+            If Not rsADO.EOF Then rsADO.MoveFirst()
             While (rsADO.EOF = False)
                 Dim myCommand2 As New OleDbCommand
-                ' Each copy gets a new SYSID; ORDER is not copied, and the time keeps its seconds.
-                mysqlCommand = "INSERT INTO s3STOCKROUTING (SYSID,sSTOCKID,sSTAGE,sTIME) VALUES (" & GetNewSeed(myDad).ToString & "," & copyTo.ToString & "," & CType(rsADO.Fields("sSTAGE").Value, Object).ToString & ",'" & Format(rsADO.Fields("sTIME").Value, "MM/dd/yyyy HH:mm:ss") & "')"
+                ' Each copy gets a new SYSID; ORDER is copied, and the time keeps its seconds.
+                mysqlCommand = "INSERT INTO s3STOCKROUTING (SYSID,sSTOCKID,sSTAGE,sTIME,[ORDER]) VALUES (" & GetNewSeed(myDad).ToString & "," & copyTo.ToString & "," & CType(rsADO.Fields("sSTAGE").Value, Object).ToString & ",'" & Format(rsADO.Fields("sTIME").Value, "MM/dd/yyyy HH:mm:ss") & "'," & If(IsDBNull(rsADO.Fields("ORDER").Value), "NULL", CType(rsADO.Fields("ORDER").Value, Object).ToString) & ")"
                 myCommand2.Connection = myDad.myOleConnection
                 myCommand2.CommandText = mysqlCommand
                 myCommand2.ExecuteScalar()
@@ -412,6 +411,7 @@ Public Class frmStockRouting
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error in route copy", "Error", True, False)
         End Try
+        rsADO.Close()
 
     End Sub
 
@@ -422,16 +422,15 @@ Public Class frmStockRouting
         myCommand.Connection = myDad.myOleConnection
         For i = 0 To grdViewRouting.RowCount - 1
             Dim myDataRow As DataRow = grdViewRouting.GetDataRow(i)
-            ' Here ORDER starts at 1, while the move, add and remove paths number from 0; both
-            ' give the same sequence because every listed row is renumbered in one pass.
-            myMainCommand &= "UPDATE S3STOCKROUTING SET [ORDER] = " & CStr(i + 1) & " WHERE SYSID = " & myDataRow("ID") & ";"
+            ' Here ORDER starts at 0, as in the move, add and remove paths.
+            myMainCommand &= "UPDATE S3STOCKROUTING SET [ORDER] = " & CStr(i) & " WHERE SYSID = " & myDataRow("ID") & ";"
         Next
         If myMainCommand <> "" Then
             myCommand.CommandText = myMainCommand
             Try
                 myCommand.ExecuteScalar()
             Catch ex As Exception
-
+                cMsgBoxOK("OK", "Error saving route order.", "Error", True, True)
             End Try
         End If
     End Sub
