@@ -84,7 +84,9 @@ Public Class frmStockTexture
                     End With
                     myStream = Nothing
                     fsRead = New FileStream(cnstFILEPATH & "s3TmpImg2.tmp", FileMode.Open, FileAccess.Read)
-                    myImg = Image.FromStream(fsRead)
+                    Using tmpImg As Image = Image.FromStream(fsRead)
+                        myImg = New Bitmap(tmpImg)
+                    End Using
                     imgCollTextures.Images.Add((myImg))
                     fsRead.Close()
                     imgLB.Items.Add(rs.Fields("sTextName").Value, cnt)
@@ -199,6 +201,10 @@ Public Class frmStockTexture
             End If
         Next
 
+        If cmdText = "" Then
+            cMsgBoxOK("OK", "Please select at least one material.", "Error", True, True)
+            Return
+        End If
         Try
             cmd.CommandText = cmdText
             cmd.ExecuteScalar()
@@ -353,7 +359,7 @@ Public Class frmStockTexture
                         cmd.ExecuteScalar()
                         cmd.CommandText = "SELECT COUNT(SYSTEXTURE) FROM AGTEXTURES"
                         ' setDefTexture makes textID, which is now the new row, the only default.
-                        If FixNullInt(cmd.ExecuteScalar()) = 0 Or chDEFTexture.Checked = True Then setDefTexture()
+                        If FixNullInt(cmd.ExecuteScalar()) = 1 Or chDEFTexture.Checked = True Then setDefTexture()
                         popTextsGrid()
                         popMatTextsGrid()
                         If purge = True Then
@@ -373,7 +379,8 @@ Public Class frmStockTexture
                         btnAddTexture.Text = "Update"
                         popTextures()
                     Catch ex As Exception
-
+                        cMsgBoxOK("OK", ex.Message, "Error", True, True)
+                        resetScreen()
                     End Try
                     bLoading = False
                 Else
@@ -385,6 +392,10 @@ Public Class frmStockTexture
                 Return
             End If
         Else
+            If txtTextName.Text = "" Then
+                cMsgBoxOK("OK", "You haven't entered a name for the texture.", "Error", True, True)
+                Return
+            End If
             If checkTextName(txtTextName.Text, textID) = False Then
                 bLoading = True
                 ' The default flag is not touched here; it is changed only through setDefTexture.
@@ -529,7 +540,7 @@ Public Class frmStockTexture
                     textID = dRow.Item("sysTexture")
                     ' Same rule as the checkbox handler: if no row is still marked default, this
                     ' row keeps the flag.
-                    grdViewTextures.ActiveFilterString = "'Default Texture' = TRUE"
+                    grdViewTextures.ActiveFilterString = "[Default Texture] = True"
                     If grdViewTextures.RowCount = 0 Then dRow.Item("Default Texture") = True
                     grdViewTextures.ActiveFilterString = ""
                 End If
@@ -568,9 +579,13 @@ Public Class frmStockTexture
             cellImg = Nothing
             Dim dRow As DataRow = grdViewTextures.GetDataRow(myIndex)
             Try
-                If hasImage(textID) = True Then
+                If hasImage(CInt(dRow("sysTexture"))) = True Then
                     GetTextureFromDB("iTEXTURE", "AGTEXTURES", "SYSTEXTURE = " & dRow("sysTexture"), cnstFILEPATH & "s3TmpImg2.tmp", myDad)
-                    cellImg = Image.FromFile(cnstFILEPATH & "s3TmpImg2.tmp")
+                    Using fsImg As New FileStream(cnstFILEPATH & "s3TmpImg2.tmp", FileMode.Open, FileAccess.Read)
+                        Using tmpImg As Image = Image.FromStream(fsImg)
+                            cellImg = New Bitmap(tmpImg)
+                        End Using
+                    End Using
                 End If
             Catch ex As Exception
             End Try
@@ -740,7 +755,7 @@ Public Class frmStockTexture
                 ' The filter leaves visible only the rows still marked default. If none remain,
                 ' this row is re-marked, so unchecking can never leave the table without a
                 ' default. The filter is cleared at once so the grid shows every row again.
-                grdViewTextures.ActiveFilterString = "'Default Texture' = TRUE"
+                grdViewTextures.ActiveFilterString = "[Default Texture] = True"
                 If grdViewTextures.RowCount = 0 Then dRow.Item("Default Texture") = True
                 grdViewTextures.ActiveFilterString = ""
 
