@@ -361,7 +361,7 @@ Public Class frmStockTrans
                 If stockTypes(stockTypes.Count - 1) = "All Types" Then
                     criteriaFilter = False
                 Else
-                    typeSrchClause &= "'" & stockTypes(i).ToString & "'"
+                    typeSrchClause &= "'" & stockTypes(0).ToString & "'"
                 End If
             Else
                 For i = 0 To stockTypes.Count - 1
@@ -573,8 +573,9 @@ Public Class frmStockTrans
         Try
             calcFinColumn(Me.rdFinCol.EditValue)
         Catch ex As Exception
-            ' Any exception from costing is reported with this timeout message.
-            s3GBCode.cMsgBoxOK("OK", "The costing function has timed out, please try filtering the list down more and running the costing again.", "Error", True, True)
+            ' Any exception from costing is reported with its own message.
+            pgBar.Visible = False
+            s3GBCode.cMsgBoxOK("OK", "The costing function could not complete: " & ex.Message, "Error", True, True)
         End Try
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Arrow
     End Sub
@@ -611,6 +612,7 @@ Public Class frmStockTrans
             dRow = GridViewTrans.GetRow(rowHandle)          'datarow of the grid row
             stockId = dRow("STOCKID")
             criidEd = dRow("CRID")
+            dRow("FIN") = ""
             stockPrice = 0
 
             ' Current costing multiplies the current level by the default supplier's cost, taken
@@ -789,7 +791,7 @@ Public Class frmStockTrans
 
                             Else ' not enough to cover stock needed
                                 sumUsedQty += qty
-                                sumUsedVal += (s3GBCode.FixNullInt(ddRow("pVALUE"))) / (s3GBCode.FixNullInt(ddRow("pQTY")) * s3GBCode.FixNullInt(ddRow("SPACKSIZE"))) * qtyAccountedFor
+                                sumUsedVal += (s3GBCode.FixNullDbl(ddRow("pVALUE"))) / (s3GBCode.FixNullInt(ddRow("pQTY")) * s3GBCode.FixNullInt(ddRow("SPACKSIZE"))) * qtyAccountedFor
                                 qtyAccountedFor = 0
                             End If
                             If qtyAccountedFor <= 0 Then
@@ -815,7 +817,11 @@ Public Class frmStockTrans
                     dRow("Info") = "" 'No cost if negative psLevel - no need to display as na as its not really na
                 Else
                     dRow("FIN") = "N/A" 'If stock level drops below 0, then value is meaningless. If value of N/A returned for the stock item level, then the value was unavailable.
-                    dRow("Info") = "Negative current stock level."
+                    If qty < 0 Then
+                        dRow("Info") = "Negative current stock level."
+                    Else
+                        dRow("Info") = "No cost available."
+                    End If
                 End If
             End If
             ' Zero stock overrides whatever Info was written above for this row.
