@@ -168,7 +168,7 @@ Public Class frmStockVal
                     total += total2
                     rsPRO2.Close()
                 Catch ex As Exception
-
+                    If rsPRO2.State <> ADODB.ObjectStateEnum.adStateClosed Then rsPRO2.Close()
                 End Try
 
                 rsPRO.MoveNext()
@@ -248,7 +248,7 @@ Public Class frmStockVal
                     total += total2
                     rsPRO2.Close()
                 Catch ex As Exception
-
+                    If rsPRO2.State <> ADODB.ObjectStateEnum.adStateClosed Then rsPRO2.Close()
                 End Try
 
                 rsPRO.MoveNext()
@@ -289,15 +289,15 @@ Public Class frmStockVal
     Private Sub tvMadeIN_NodeMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles tvMadeIN.NodeMouseClick
         ' Passes everything up to and including the space before " : ", so "MAIN : £12.50" sends
         ' "MAIN " (InStr gives 5, Mid keeps 5 characters). A node text without " : " gives InStr 0
-        ' and sends an empty string. Product type nodes and the root "Stock" node are parsed the
-        ' same way.
-        PopMadeChart(VB.Mid(e.Node.Text, 1, VB.InStr(e.Node.Text, " : ")))
+        ' and sends an empty string. Only location nodes are parsed. Product type nodes and the root
+        ' "Stock" node leave the chart as it is.
+        If e.Node.Level = 1 Then PopMadeChart(VB.Mid(e.Node.Text, 1, VB.InStr(e.Node.Text, " : ")))
     End Sub
 
     Private Sub tvBoughtIN_NodeMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles tvBoughtIN.NodeMouseClick
         ' Parsed the same way as the made-in tree, so the text format set when the tree is filled
         ' must keep " : " after the name.
-        PopBoughtChart(VB.Mid(e.Node.Text, 1, VB.InStr(e.Node.Text, " : ")))
+        If e.Node.Level = 1 Then PopBoughtChart(VB.Mid(e.Node.Text, 1, VB.InStr(e.Node.Text, " : ")))
     End Sub
 #End Region
 #Region " Help Functions "
