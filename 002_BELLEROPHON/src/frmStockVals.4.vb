@@ -106,7 +106,7 @@ Partial Public Class frmStockVals
             total = getResult(flagMadeIn, result, stockID, CInt(row.Item(firstDef)), "", "FROM S3STOCKLEVELS WHERE")
             newRow = dt.NewRow()
             ' From here on the colour ID is used, both for the name lookup in S3COLOURS and for
-            ' the zero-reason queries on S3STOCKLEVELS.
+            ' the cost query on S3STOCKCOLOURS. The level query keeps the stock-colour row's SYSID.
             If firstDef = "SYSID" Then firstDef = "SCOLOURID"
             alphaResult = s3GBCode.GetText(thirdDef, secondDef, "SYSID = " & row.Item(firstDef), myDad)
             newRow.Item(headerOne) = alphaResult
@@ -121,7 +121,7 @@ Partial Public Class frmStockVals
                     If flagMadeIn Then
                         'if it is colours...
                         cmd.CommandText = "SELECT SCURRENT FROM S3STOCKLEVELS WHERE SSTOCKID = " & stockID & _
-                            " AND SCOLOURID = " & row.Item(firstDef)
+                            " AND SCOLOURID = " & row.Item("SYSID")
                         If cmd.ExecuteScalar = 0 Then
                             newRow.Item(cH3) = "Current level zero."
                         Else
@@ -184,13 +184,15 @@ Partial Public Class frmStockVals
                           "CASE WHEN s3STOCKDESCRIPTION.sMADEIN='False' " & _
                            "THEN 'Bought In' " & _
                            "ELSE 'Made In' " & _
-                       "END AS SMADEIN " & sql & " GROUP BY sMADEIN ORDER BY SMADEIN"
+                       "END AS SMADEIN " & sql & " GROUP BY CASE WHEN s3STOCKDESCRIPTION.sMADEIN='False' " & _
+                           "THEN 'Bought In' ELSE 'Made In' END ORDER BY SMADEIN"
 
                 sqlAddendum_Level2 = "SELECT  " & _
                          "CASE WHEN s3STOCKDESCRIPTION.sMADEIN='False' " & _
                           "THEN 'Bought In' " & _
                           "ELSE 'Made In' " & _
-                      "END AS SMADEIN, sTYPEDESC " & sql & " GROUP BY sMADEIN, sTYPEDESC ORDER BY SMADEIN, STYPEDESC"
+                      "END AS SMADEIN, sTYPEDESC " & sql & " GROUP BY CASE WHEN s3STOCKDESCRIPTION.sMADEIN='False' " & _
+                          "THEN 'Bought In' ELSE 'Made In' END, sTYPEDESC ORDER BY SMADEIN, STYPEDESC"
 
                 Dim madeIN_Ad As New OleDbDataAdapter(sqlAddendum_Level1, myDad.myOleConnection)
                 Dim Type_Ad As New OleDbDataAdapter(sqlAddendum_Level2, myDad.myOleConnection)
