@@ -103,7 +103,13 @@ Partial Public Class frmStockVals
                     sSQL = sSQL & " s3STOCKDESCRIPTION ON s3STOCKRANGECOSTING.sSTOCKID = s3STOCKDESCRIPTION.sSTOCKID INNER JOIN"
                     sSQL = sSQL & " s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID INNER JOIN"
                     sSQL = sSQL & " s3STOCKLOCATIONS ON s3STOCKLOCLEVEL.sLOCATIONID = s3STOCKLOCATIONS.SYSID"
-                    sSQL = sSQL & " WHERE BASE IN (" & sLocs & ") AND STYPEDESC IN (" & sProdTypes & ")" & " AND SMADEIN = '" & bIsMadeIn & "'"
+                    sSQL = sSQL & " WHERE SMADEIN = '" & bIsMadeIn & "'"
+                    If sLocs <> "" Then
+                        sSQL = sSQL & " AND BASE IN (" & sLocs & ")"
+                    End If
+                    If sProdTypes <> "" Then
+                        sSQL = sSQL & " AND STYPEDESC IN (" & sProdTypes & ")"
+                    End If
                     If stockID > 0 Then
                         sSQL = sSQL & " AND s3STOCKDESCRIPTION.sSTOCKID = " & stockID
                     End If
@@ -124,7 +130,13 @@ Partial Public Class frmStockVals
                     ' The inner joins through orders and progress keep only stock on order lines
                     ' whose progress maps to a chosen valuation category, and each location level
                     ' row repeats once per matching order line.
-                    sSQL = sSQL & " WHERE STITLE IN (" & sProgType & ") AND BASE IN (" & sLocs & ") AND STYPEDESC IN (" & sProdTypes & ")" & " AND SMADEIN = '" & bIsMadeIn & "'"
+                    sSQL = sSQL & " WHERE STITLE IN (" & sProgType & ") AND SMADEIN = '" & bIsMadeIn & "'"
+                    If sLocs <> "" Then
+                        sSQL = sSQL & " AND BASE IN (" & sLocs & ")"
+                    End If
+                    If sProdTypes <> "" Then
+                        sSQL = sSQL & " AND STYPEDESC IN (" & sProdTypes & ")"
+                    End If
                     If stockID > 0 Then
                         sSQL = sSQL & " AND s3STOCKDESCRIPTION.sSTOCKID = " & stockID
                     End If
@@ -251,6 +263,10 @@ Partial Public Class frmStockVals
                     sLocs = sLocs + "'" + Replace(CStr(Me.clbcLocations.Items(i).Value), "'", "''") + "',"
                 End If
             Next
+            If sLocs = "" Then
+                Cursor.Current = Cursors.Default
+                Exit Sub
+            End If
             sLocs = Mid(sLocs, 1, Len(sLocs) - 1)
         End If
 
