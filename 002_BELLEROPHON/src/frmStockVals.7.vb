@@ -136,7 +136,7 @@ Partial Public Class frmStockVals
                     If typeDesc = drDataRow("SMADEIN") Then
                         'Look through stocks for the current type
                         If typeDesc = "Bought In" Then
-                            sqlQuery = "SELECT     s3ORDERDETAIL.sITEM, s3ORDERDETAIL.sRANGE, s3ORDERDETAIL.sQTY, s3STOCKRANGELEVELS.sALLOCATED, s3STOCKRANGELEVELS.sCURRENT"
+                            sqlQuery = "SELECT     s3ORDERDETAIL.sITEM, s3ORDERDETAIL.sRANGE, s3ORDERDETAIL.sQTY, s3STOCKRANGELEVELS.sALLOCATED, s3STOCKRANGELEVELS.sCURRENT, " & colName
                             sqlQuery = sqlQuery & " FROM         s3STOCKRANGELEVELS INNER JOIN"
                             sqlQuery = sqlQuery & " s3ORDERDETAIL ON s3STOCKRANGELEVELS.sSTOCKID = s3ORDERDETAIL.sITEM AND "
                             sqlQuery = sqlQuery & " s3STOCKRANGELEVELS.sRANGEID = s3ORDERDETAIL.sRANGE RIGHT OUTER JOIN"
@@ -174,7 +174,7 @@ Partial Public Class frmStockVals
                                             nextType += stockCost * rsFin.Fields(colName).Value
                                         End If
                                     Else
-                                        For x = 0 To rsFin.Fields("sQTY").Value
+                                        For x = 1 To rsFin.Fields("sQTY").Value
                                             With pbFinCalc.Properties
                                                 .Maximum = .Maximum + 1
                                             End With
