@@ -421,6 +421,8 @@ Public Class frmSuppStockImp
 
                     Cursor.Current = Cursors.Default
                     tbFileName.Text = "Unable to read the CSV file. This program will only read Comma Seperated Value Files. (" & ex.ToString & ")"
+                    dgvImp.Columns.Clear()
+                    Throw
 
                 End Try
             End With
@@ -688,6 +690,7 @@ Public Class frmSuppStockImp
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        rsColours.Close()
 
         Return 1
     End Function
@@ -707,6 +710,7 @@ Public Class frmSuppStockImp
         Dim sSQL As String
         sSQL = "SELECT * FROM s3RANGES where rRANGENAME='" & Replace(CStr(myRow.Cells(23).Value), "'", "''") & "'"
         rsRange.Open(sSQL, myDad.myConnection, 1, -1)
+        Try
         If rsRange.RecordCount > 0 Then
             rsRange.MoveFirst()
             Do Until rsRange.EOF
@@ -772,6 +776,9 @@ Public Class frmSuppStockImp
             Loop
 
         End If
+        Finally
+            rsRange.Close()
+        End Try
         Return 1
     End Function
 
@@ -1370,12 +1377,12 @@ Public Class frmSuppStockImp
         mySQL = "UPDATE s3STOCKDESCRIPTION SET "
         mySQL += "sDESCRIPTION='" & slDesc & "',"              ' LONGDESC COLUMN 
         mySQL += "sSHORTDESC='" & sDesc & "',"                   ' SHORTDESC COLUMN
-        mySQL += "sSTockType=" & s3GBCode.GetID("SYSID", "s3STOCKTYPES", "sTYPECODE=" & myRow.Cells(3).Value.ToString, myDad).ToString & ","                  ' PRODTYPE COLUMN          
+        mySQL += "sSTockType=" & s3GBCode.GetID("SYSID", "s3STOCKTYPES", "sTYPECODE='" & Replace(myRow.Cells(3).Value.ToString, "'", "''") & "'", myDad).ToString & ","                  ' PRODTYPE COLUMN          
         mySQL += "sOURCODE='" & sCode & "',"                 ' CODE COLUMN
         mySQL += "sINGUIDE=?,"                     ' INGUIDE COLUMN
         mySQL += "sMADEIN=?,"                     ' MADEIN COLUMN
         mySQL += "sTAGGED=?,"              ' TAGGED COLUMN 
-        mySQL += "sPUBLISH='" & myRow.Cells(4).Value.ToString & "',"              ' PUBLISH COLUMN 
+        mySQL += "sPUBLISH=?,"              ' PUBLISH COLUMN 
         mySQL += "sUSEEXPIRY=?,"
         mySQL += "sUSEACT=?"
         mySQL += " WHERE sSTOCKID=" & iStockID.ToString
