@@ -387,6 +387,8 @@ Partial Public Class frmSuppliers
         btnCancel.Visible = True
         chkVatable.Checked = True
         chkBellToBell.Checked = False
+        chkInternal.Checked = False
+        chkPOCover.Checked = False
         txtSuppName.Focus()
     End Sub
 
