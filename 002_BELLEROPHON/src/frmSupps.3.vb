@@ -285,7 +285,7 @@ Partial Public Class frmSupps
 
             myID = s3GBCode.ShowLookupGrid(myDad, mySQL, txtPostCode, "Post Code", "ID", True)
 
-            myRefVal = myID.ToString
+            If myID <> 0 Then myRefVal = myID.ToString
 
             If myRefVal = "" Then
                 'do nothing
@@ -300,6 +300,7 @@ Partial Public Class frmSupps
                     txtAdd4.Text = myRs.Fields("TWN").Value
                     txtAdd5.Text = myRs.Fields("CTT").Value
                 End If
+                myRs.Close()
             End If
             Cursor.Current = Cursors.Default
         Else
