@@ -140,10 +140,11 @@ Public Class frmSysAlerts
             mySelect = mySelect & " ORDER BY [Sent Date], [Sent Time]"
 
             myRs.Open(mySelect, myDad.myConnection, 1, -1, -1)
+            Try
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
                 While Not myRs.EOF
-                    AddMsgToCal(myRs.Fields("ID").Value.ToString, myRs.Fields("Message").Value, myRs.Fields("Sent Date").Value, myRs.Fields("Sent Time").Value, myRs.Fields("USERSENTID").Value.ToString, myRs.Fields("Msg From").Value, myRs.Fields("MSGREAD").Value)
+                    AddMsgToCal(myRs.Fields("ID").Value.ToString, myRs.Fields("Message").Value, myRs.Fields("Sent Date").Value, myRs.Fields("Sent Time").Value, myRs.Fields("USERSENTID").Value.ToString, myRs.Fields("Msg From").Value.ToString, myRs.Fields("MSGREAD").Value)
                     myRs.MoveNext()
                 End While
                 ' Moving the focus to -1 and back to 0 makes FocusedRowChanged fire even when row
@@ -152,8 +153,9 @@ Public Class frmSysAlerts
                 GridViewAlerts.FocusedRowHandle = -1
                 GridViewAlerts.FocusedRowHandle = 0
             End If
-
+            Finally
             myRs.Close()
+            End Try
         Catch ex As Exception
             cMsgBoxOK("Ok", "There was an Error getting the System Messages.", "Error", False, False)
         End Try
@@ -302,10 +304,11 @@ Public Class frmSysAlerts
                     myDad.ribsMain.ItemLinks(0).Caption = (myDad.ribsMain.ItemLinks.Count - 1).ToString & " Message(s): of " & CondRecordCount(myDad, "s3USERMESSAGES", "SENTTO=" & myDad.UserId.ToString).ToString
                     ' Read messages have no grid row, so a grid row is removed only for an unread
                     ' message.
-                    If SchedAlerts.SelectedAppointments(0).LabelId = iUnReadMsg Then
+                    Dim selApt As Appointment = SchedAlerts.SelectedAppointments(0)
+                    If selApt.LabelId = iUnReadMsg Then
                         GridViewAlerts.DeleteSelectedRows()
                     End If
-                    SchedAlerts.SelectedAppointments(0).Delete()
+                    selApt.Delete()
                     txtMsg.Text = ""
 
                 Catch ex As Exception
