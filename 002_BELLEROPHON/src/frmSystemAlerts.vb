@@ -243,10 +243,10 @@ Partial Public Class frmSystemAlerts
         Dim mnyResponse As Long
         Dim bError As Boolean = False
         Dim sError As String = ""
-        ' The checks run in order and the first failure sets the message shown. Only NEW checks
-        ' for a duplicate code, so an update may keep the alert's current code.
+        ' The checks run in order and the first failure sets the message shown. An update checks
+        ' for a duplicate code only when the code changes, so it may keep the alert's current code.
         If Not bError Then
-            If mySaveMode = "NEW" Then
+            If mySaveMode = "NEW" OrElse txtAlertCode.Text <> lviewSysAlerts.SelectedItems(0).SubItems(1).Text Then
                 bError = TestCodeExists(txtAlertCode.Text)
                 sError = "This Code already Exists. Please Enter another one."
             End If
