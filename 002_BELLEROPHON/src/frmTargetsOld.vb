@@ -29,9 +29,9 @@ Public Class frmTargetsOld
     Private Function CalcYear() As String
         Dim RetStr As String = ""
         Dim rs As New Recordset
-        ' Going through a date-only string drops the time of day. The period containing today then
+        ' Taking only the date part drops the time of day. The period containing today then
         ' matches on its last day when pPERIODEND is stored without a time.
-        Dim today As Date = Format(Now, "dd/MM/yyyy")
+        Dim today As Date = Now.Date
         Dim sqlSt As String = "SELECT * FROM s3ACCOUNTPERIODS"
         rs.Open(sqlSt, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
 
@@ -124,6 +124,8 @@ Public Class frmTargetsOld
             dgvInd.Columns("TOTAL").Width = 50
         Catch ex As Exception
 
+        Finally
+            If rs2.State = ObjectStateEnum.adStateOpen Then rs2.Close()
         End Try
 
     End Sub
@@ -161,6 +163,8 @@ Public Class frmTargetsOld
             dgvEdit.Rows(0).Cells(1).Value = myName
         Catch ex As Exception
 
+        Finally
+            If rs2.State = ObjectStateEnum.adStateOpen Then rs2.Close()
         End Try
 
     End Sub
@@ -183,6 +187,8 @@ Public Class frmTargetsOld
 
         Catch ex As Exception
 
+        Finally
+            If rs2.State = ObjectStateEnum.adStateOpen Then rs2.Close()
         End Try
     End Sub
     Private Sub GetDivisions()
@@ -200,7 +206,7 @@ Public Class frmTargetsOld
         cbType.Text = cbType.Items(0).ToString
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.TabIndexChanged
+    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' Tab indexes map to the header text: 0 is Invoice Sales, 1 is Leads and 2 is Conversion
         ' Rates.
         If TabControl1.SelectedIndex = 0 Then
@@ -222,6 +228,8 @@ Public Class frmTargetsOld
 
         Dim myTarget As Double
         If tbTarget.Text = "" Then
+            myTarget = 0
+        ElseIf Not IsNumeric(tbTarget.Text) Then
             myTarget = 0
         Else
             myTarget = CDbl(tbTarget.Text)
@@ -316,6 +324,8 @@ Public Class frmTargetsOld
                 ' and the list stays empty.
                 cbSub.Text = cbSub.Items(0).ToString
             Catch ex As Exception
+            Finally
+                If rs3.State = ObjectStateEnum.adStateOpen Then rs3.Close()
             End Try
         End If
 
@@ -333,6 +343,8 @@ Public Class frmTargetsOld
                 End While
                 cbSub.Text = cbSub.Items(0).ToString
             Catch ex As Exception
+            Finally
+                If rs3.State = ObjectStateEnum.adStateOpen Then rs3.Close()
             End Try
         End If
         If sItemType = "Individual" Then
@@ -349,6 +361,8 @@ Public Class frmTargetsOld
                 End While
                 cbSub.Text = cbSub.Items(0).ToString
             Catch ex As Exception
+            Finally
+                If rs3.State = ObjectStateEnum.adStateOpen Then rs3.Close()
             End Try
         End If
 
