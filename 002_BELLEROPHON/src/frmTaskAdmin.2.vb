@@ -30,6 +30,7 @@ Partial Public Class frmTaskAdmin
                 ListBoxControl1.Items.Add(Cmd7.Fields("sysid").Value.ToString)
                 Cmd7.MoveNext()
             Loop
+            Cmd7.Close()
         End If
     End Sub
     Private Sub BarButtonItem7_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem7.ItemClick
@@ -119,10 +120,11 @@ Partial Public Class frmTaskAdmin
         ' match.
         If numFound("agCUSTSTAFFASSIGN", "staffID", "iCustID = " & custID & " and iRoleID = " & roleID) > 0 Then
             Cmd5.MoveFirst()
-            Return Cmd5.Fields("staffID").Value.ToString
+            roleHasStaff = Cmd5.Fields("staffID").Value.ToString
         Else
-            Return "Nothing Found"
+            roleHasStaff = "Nothing Found"
         End If
+        Cmd5.Close()
     End Function
     ''' <summary>
     ''' Returns escStaffID of the first assignment for this customer and role, or 0 when there is
@@ -134,11 +136,12 @@ Partial Public Class frmTaskAdmin
         Dim SQL As String = "Select * from agCUSTSTAFFASSIGN where iCustID = " & custID & " and iRoleID = " & roleID
         Cmd5.Open(SQL)
         If Cmd5.EOF Then
-            Return 0
+            getEscID = 0
         Else
             Cmd5.MoveFirst()
-            Return Cmd5.Fields("escStaffID").Value
+            getEscID = Cmd5.Fields("escStaffID").Value
         End If
+        Cmd5.Close()
     End Function
     Private Sub lbCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbCustomer.Click
         ' lbCustID holds the ID for each entry of lbCustomer at the same index, so matching the
@@ -201,8 +204,8 @@ Partial Public Class frmTaskAdmin
             ' Each child row holds only the task ID; its display name is looked up one row at a
             ' time.
             lsbAssignChildTasks.Items.Add(lookupID("agtaskadmin", "systaskadmin", drChildID("sysChildTask"), "staskname", role))
-            drChildID.NextResult()
         Loop
+        drChildID.Close()
         lsbAssignChildTasks.SelectedIndex = -1
     End Sub
     ''' <summary>
@@ -290,9 +293,15 @@ Partial Public Class frmTaskAdmin
         Dim Cmd7 As New ADODB.Recordset
         Cmd7.ActiveConnection = myDad.myConnection
         Cmd7.Open("Select email from s3Staff where sysid = " & userID)
-        If Cmd7.EOF Then Return ("No email address found")
+        If Cmd7.EOF Then
+            Cmd7.Close()
+            Return ("No email address found")
+        End If
         Cmd7.MoveFirst()
-        Return Cmd7.Fields("email").Value
+        Dim email As Object = Cmd7.Fields("email").Value
+        Cmd7.Close()
+        If IsDBNull(email) Then Return ("No email address found")
+        Return email
 
     End Function
     Private Sub btnAlert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlert.Click
