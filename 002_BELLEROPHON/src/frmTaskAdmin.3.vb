@@ -304,8 +304,9 @@ Partial Public Class frmTaskAdmin
             Dim RS1 As New ADODB.Recordset
 
             ' apt.StatusId is passed as the sysAlertID key. Everything below that reads RS1
-            ' assumes this returned at least one row.
+            ' checks first that this returned at least one row.
             RS1 = getAlertDetails(apt.StatusId)
+            Dim hasAlert As Boolean = Not RS1.EOF
 
             Me.Location = New Point(300, 300)
             Me.Text = apt.Subject
@@ -329,24 +330,29 @@ Partial Public Class frmTaskAdmin
 
             ' This reads the first row of RS1. The same value is used as the task id for both the
             ' child and the parent lookups.
-            Dim returnVal As Integer = RS1("systaskassign").Value
+            Dim returnVal As Integer = 0
+            If hasAlert Then returnVal = RS1("systaskassign").Value
             ' Only a positive systaskassign links the alert to a task. Zero or negative values
             ' skip both the child and the parent lookups.
             If returnVal > 0 Then
-                If taskChildren(RS1("systaskassign").Value).HasRows Then
+                Dim dChild As OleDb.OleDbDataReader = taskChildren(RS1("systaskassign").Value)
+                If dChild.HasRows Then
                     Me.Controls.Add(btnViewChild)
                     btnViewChild.Text = "Child Tasks"
                 End If
-                If taskParent(RS1("systaskassign").Value).HasRows Then
+                dChild.Close()
+                Dim dParent As OleDb.OleDbDataReader = taskParent(RS1("systaskassign").Value)
+                If dParent.HasRows Then
                     Me.Controls.Add(btnViewParent)
                     btnViewParent.Text = "Parent Tasks"
                 End If
+                dParent.Close()
             End If
 
             ' A status other than Open or Closed leaves aptStatus with no selection.
-            If RS1("Status").Value = "Open" Then
+            If hasAlert AndAlso RS1("Status").Value = "Open" Then
                 aptStatus.SelectedItem = "Open"
-            ElseIf RS1("status").Value = "Closed" Then
+            ElseIf hasAlert AndAlso RS1("status").Value = "Closed" Then
                 aptStatus.SelectedItem = "Closed"
             End If
 
@@ -371,8 +377,8 @@ Partial Public Class frmTaskAdmin
             btnDelete.Size = New Drawing.Size(150, 23)
             btnDelete.Location = New Point(150, 400)
             lblUpdateMess.Location = New Point(15, 450)
-            btnViewChild.Location = New Point(15, 550)
-            btnViewParent.Location = New Point(45, 550)
+            btnViewChild.Location = New Point(15, 480)
+            btnViewParent.Location = New Point(150, 480)
 
             Me.Controls.Add(lblSubject)
             Me.Controls.Add(aptSubject)
@@ -407,10 +413,13 @@ Partial Public Class frmTaskAdmin
             aptSubject.Text = apt.Subject
             aptStartDate.Text = apt.Start
             ' The stored remind date is assigned as text, so the picker has to parse it.
-            aptRemindDate.Text = RS1("dRemindDate").Value
-            aptAssignedTo.Text = RS1("ForeName").Value & " " & RS1("Surname").Value
+            If hasAlert Then
+                aptRemindDate.Text = RS1("dRemindDate").Value
+                aptAssignedTo.Text = RS1("ForeName").Value & " " & RS1("Surname").Value
+            End If
 
             aptDescription.Text = apt.Description
+            RS1.Close()
 
         End Sub
 
