@@ -12,6 +12,7 @@ Partial Public Class frmTaskAdmin
     Partial Public Class MyCustomEditForm : Inherits Form
 
         'The controls that represents the appointment fields in this editor
+        Private updateFailed As Boolean
 
         Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
             lblUpdateMess.Visible = True
@@ -37,6 +38,10 @@ Partial Public Class frmTaskAdmin
             rsCommon.Close()
             'Update the alert, passing the ID of the row.
             updateAlert(apt.StatusId, priorityid)
+            If updateFailed Then
+                lblUpdateMess.Text = "The alert could not be updated."
+                Exit Sub
+            End If
             lblUpdateMess.Text = "The alert has been updated."
             ' Hiding Update and adding OK means the form is only submitted once and can then only
             ' be closed.
@@ -102,12 +107,14 @@ Partial Public Class frmTaskAdmin
 
             rsUpdateAlert.CommandText = sqlcommand
             rsUpdateAlert.Connection = myDad.myOleConnection
+            updateFailed = False
             Try
                 rsUpdateAlert.ExecuteScalar()
                 ' The audit entry is only written once the update has run without an exception.
                 audit(myDad.UserId, "agAlerts", "Update", CInt(alertID), myDad)
             Catch ex As Exception
                 cMsgBoxOK("OK", "There has been an Error", "Error", True, True)
+                updateFailed = True
             End Try
         End Sub
     End Class
