@@ -142,9 +142,9 @@ Public Class frmTaskAssign
     Private Sub lbStaffCustRole_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbStaffCustRole.SelectedIndexChanged
         Dim id As String
         If Me.lbStaffCustRole.SelectedIndex <> -1 Then
-            id = roleHasStaff(Me.taskCustID, Me.taskRoleID)
             taskRoleName = Me.lbStaffCustRole.SelectedItem
             taskRoleID = getID("agJobRoles", "sJobRole", taskRoleName, "sysJobRoles")
+            id = roleHasStaff(Me.taskCustID, Me.taskRoleID)
             If id <> "Nothing Found" Then
                 assignStaffID = id
             End If
@@ -174,6 +174,7 @@ Public Class frmTaskAssign
         Else
             lookupID = ""
         End If
+        rs.Close()
     End Function
     Function roleHasStaff(ByVal custID As Integer, ByVal roleID As Integer) As String
         Dim rsStaff As New ADODB.Recordset
@@ -187,6 +188,7 @@ Public Class frmTaskAssign
         Else
             roleHasStaff = "Nothing Found"
         End If
+        rsStaff.Close()
     End Function
     Function numFound(ByVal tbl As String, ByVal field As String, ByVal clause As String) As Integer
         Dim adoCLicmd As New OleDb.OleDbCommand
@@ -218,6 +220,7 @@ Public Class frmTaskAssign
             rs.MoveFirst()
             getID = rs(idField).Value
         End If
+        rs.Close()
     End Function
     Private Sub lbCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbCustomer.Click
 
@@ -308,7 +311,11 @@ Public Class frmTaskAssign
         If taskRoleName <> "No roles added." Then
             Dim newTask As New frmAssignTasks
             newTask.myDad = Me.myDad
-            newTask.custID = CType(Me.myMum.lblSYSID.Text, Integer)
+            If taskCustID <> 0 Then
+                newTask.custID = taskCustID
+            Else
+                newTask.custID = CType(Me.myMum.lblSYSID.Text, Integer)
+            End If
             newTask.roleName = taskRoleName
             newTask.roleID = taskRoleID
             newTask.assignType = "customer"
