@@ -51,7 +51,7 @@ Public Class frmUrgent
         cJI = nRL + nKOE + nCI
         cJU = nPE + nU
 
-        lJI.Text = cJI.ToString + "/25"
+        lJI.Text = cJI.ToString + "/15"
         lJU.Text = cJU.ToString + "/10"
 
         ' Rating is 4 × (importance + urgency), so the top picks give 4 × (15 + 10) = 100,
