@@ -265,6 +265,7 @@ Public Class frmUserNew
                         mySQL = "SELECT USERNAME FROM s3USER WHERE USERNAME='" & CheckString(txtUsername.Text) & "'"
                         myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, -1)
                         myUserCnt = myRS.RecordCount
+                        myRS.Close()
                         If myUserCnt > 0 Then
                             cMsgBoxOK("Ok", "Username already exists. Another Username will be suggested.", "Duplicate Username", False, False)
                             txtUsername.Text = txtUsername.Text & myUsernameExistsCount
@@ -307,10 +308,12 @@ Public Class frmUserNew
                                     End If
                                 Catch ex As Exception
                                     cMsgBoxOK("Ok", "Error Saving New User.", "Error", False, False)
+                                    Exit Sub
                                 End Try
                             End With
+                            Dim myTempDad As frmBellerophon = Nothing
                             Try
-                                Dim myTempDad As New frmBellerophon
+                                myTempDad = New frmBellerophon
                                 Dim myTempConnString As String
                                 Dim myTempOleConnString As String
                                 Dim myTempOleConnString2 As String
@@ -345,6 +348,11 @@ Public Class frmUserNew
                                 myTempDad.Close()
                             Catch ex As Exception
                                 cMsgBoxOK("Ok", "Error Adding Login Details to Server. Check Login Details don't already exist in Database.", "Error", False, False)
+                            Finally
+                                If myTempDad IsNot Nothing Then
+                                    If myTempDad.myConnection.State <> ObjectStateEnum.adStateClosed Then myTempDad.myConnection.Close()
+                                    myTempDad.myOleConnection.Dispose()
+                                End If
                             End Try
                             btnRefreshUsers.PerformClick()
                             btnRefreshStaff.PerformClick()
@@ -388,6 +396,7 @@ Public Class frmUserNew
         mySQL = "SELECT PASSWORD FROM s3USER WHERE SYSID=" & lviewUsers.SelectedItems(0).SubItems(0).Text
         myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, -1)
         myPassword = myRS.Fields("PASSWORD").Value
+        myRS.Close()
         btnAmend.Enabled = False
         pAmend.Visible = True
         lblAUser.Text = "Amend User Details for " & lviewUsers.SelectedItems(0).SubItems(1).Text
@@ -450,7 +459,7 @@ Public Class frmUserNew
     End Sub
 
     Private Sub txtAUsername_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAUsername.KeyPress
-        If Not Char.IsLetter(e.KeyChar) And Not Char.IsLetter(e.KeyChar) Then
+        If Not Char.IsLetter(e.KeyChar) And Not Char.IsDigit(e.KeyChar) Then
             If Asc(e.KeyChar) <> 8 Then
                 e.Handled = True
             End If
@@ -603,6 +612,8 @@ Public Class frmUserNew
                             SystemALERT(myDad, CInt(lviewUsers.SelectedItems(I).SubItems(0).Text), "EVERYBODYOUT")
                         Next
                     Catch ex As Exception
+                        cMsgBoxOK("Ok", "Error sending logout alert to the selected user.", "Error", False, False)
+                        Exit Sub
                     End Try
                     cMsgBoxOK("OK", "Kicked selected user.", "Remote Logout", True, False)
                 End If
@@ -806,6 +817,7 @@ Public Class frmUserNew
     End Sub
 
     Private Sub BtnClearUserAlerts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClearUserAlerts.Click
+        If lviewUsers.SelectedItems.Count = 0 Then Exit Sub
         If CanUserAccess(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False) Then
             If cMsgBox("Ok", "Cancel", "Are you sure you want to Clear all present alerts for " & lviewUsers.SelectedItems(0).SubItems(1).Text & ".", "Clear Alerts", False, False) = MsgBoxResult.Ok Then
                 Try
