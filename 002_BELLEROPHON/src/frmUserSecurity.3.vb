@@ -295,11 +295,11 @@ Partial Public Class frmUserSecurity
                     If GridViewModules.GetSelectedRows()(myCount) >= 0 Then
                         mySelRow = GridViewModules.GetSelectedRows()(myCount)
 
+                        Dim myRS As New ADODB.Recordset
                         Try
                             ' Each module has its own Try, so a failure on one module does not
                             ' stop the others.
                             myID = GridViewModules.GetRowCellValue(mySelRow, "ID").ToString
-                            Dim myRS As New ADODB.Recordset
                             Dim mySQL As String = "SELECT * FROM s3SECURITYBUTTONS WHERE fMODULEID=" & myID
                             ' A keyset cursor is used so that RecordCount holds the real row
                             ' count. A forward-only cursor would report -1 and the loop would be
@@ -324,6 +324,7 @@ Partial Public Class frmUserSecurity
                             DelData("s3SECURITYFORMS", "mMODULEID=" & myID)
                             DelData("s3SECURITYBUTTONS", "fMODULEID=" & myID)
                         Catch ex As Exception
+                            If (myRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then myRS.Close()
                             s3GBCode.cMsgBoxOK("Ok", "There was an Error in Removing the Module.", "Error", False, False)
                         End Try
                     End If
