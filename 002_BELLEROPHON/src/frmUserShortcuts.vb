@@ -41,6 +41,7 @@ Public Class frmUserShortcuts
         SQL &= "WHERE(s3USER.SYSID = USERID) ORDER BY sDate DESC, sTime DESC) NOT LIKE 'WEB%') "
         SQL &= "ORDER BY s3STAFF.FORENAME, s3STAFF.SURNAME"
         rsUsers.Open(SQL, myDad.myConnection, 1, -1)
+        rsUsers.Close()
         Dim da As New System.Data.OleDb.OleDbDataAdapter(SQL, myDad.myOleConnection)
         Dim dt As New DataTable("Users")
         da.Fill(dt)
