@@ -59,14 +59,13 @@ Partial Public Class frmUserShorts
         Try
             lvScreens.Items.Clear()
 
-            tmpString = "SELECT s3USERSHORTS.USERID,s3SECURITYFORMS.SYSID,s3USERSHORTS.ICON, s3SECURITYFORMS.sSCREENNAME, s3SECURITYFORMS.sFORMNAME, s3SECURITYFORMS.mMODULEID FROM s3SECURITYFORMS LEFT OUTER JOIN s3USERSHORTS ON s3SECURITYFORMS.sFORMNAME = s3USERSHORTS.FORMNAME ORDER BY s3SECURITYFORMS.sSCREENNAME"
+            tmpString = "SELECT s3USERSHORTS.USERID,s3SECURITYFORMS.SYSID,s3USERSHORTS.ICON, s3SECURITYFORMS.sSCREENNAME, s3SECURITYFORMS.sFORMNAME, s3SECURITYFORMS.mMODULEID FROM s3SECURITYFORMS LEFT OUTER JOIN s3USERSHORTS ON s3SECURITYFORMS.sFORMNAME = s3USERSHORTS.FORMNAME AND s3USERSHORTS.USERID = " & myDad.UserId.ToString & " ORDER BY s3SECURITYFORMS.sSCREENNAME"
 
             rsData.Open(tmpString)
             ' An empty recordset throws here, and the outer Catch leaves the list empty.
             rsData.MoveFirst()
             Do While Not rsData.EOF
-                ' The join has no user filter, so a screen shortcut by several users gives one row
-                ' per user.
+                ' The join only takes this user's shortcuts, so each screen gives one row.
                 tmpItem = New System.Windows.Forms.ListViewItem((rsData.Fields("SYSID").Value.ToString))
                 tmpItem.SubItems.Add(rsData.Fields("sSCREENNAME").Value.ToString)
                 ' This is the hidden zero-width column. Add, remove and the access check all key
@@ -86,6 +85,8 @@ Partial Public Class frmUserShorts
             rsData.Close()
         Catch ex As Exception
 
+        Finally
+            If rsData.State = ADODB.ObjectStateEnum.adStateOpen Then rsData.Close()
         End Try
     End Sub
 
@@ -97,17 +98,17 @@ Partial Public Class frmUserShorts
         End If
         Dim cmd As New System.Data.OleDb.OleDbCommand
         Dim strSql As String
-        ' Removing any existing row for this form first means adding again replaces the icon
-        ' instead of piling up rows.
-        strSql = "DELETE FROM s3USERSHORTS WHERE FORMNAME=?"
-        cmd.Parameters.AddWithValue("FORMNAME", lvScreens.SelectedItems(0).SubItems(2).Text)
-        Try
-            cmd.Connection = myDad.myOleConnection
-            cmd.CommandText = strSql
-            cmd.ExecuteScalar()
-        Catch ex As Exception
-        End Try
         If CheckUserAccess() Then
+            ' Removing this user's existing row for this form first means adding again replaces the icon
+            ' instead of piling up rows.
+            strSql = "DELETE FROM s3USERSHORTS WHERE FORMNAME=? AND USERID=" & myDad.UserId.ToString
+            cmd.Parameters.AddWithValue("FORMNAME", lvScreens.SelectedItems(0).SubItems(2).Text)
+            Try
+                cmd.Connection = myDad.myOleConnection
+                cmd.CommandText = strSql
+                cmd.ExecuteScalar()
+            Catch ex As Exception
+            End Try
             ' SYSID comes from GetNewSeed and ICON is the icon's list position, which equals its
             ' ImageList1 index. Picking the 13th icon stores 12.
             strSql = "INSERT INTO s3USERSHORTS (SYSID,USERID,FORMNAME,ICON) VALUES (" & _
@@ -131,10 +132,10 @@ Partial Public Class frmUserShorts
         End If
     End Sub
     Private Function CheckUserAccess() As Boolean
+        Dim rsData As New ADODB.Recordset
         Try
             Dim myGrant As Boolean = False
             Dim strSql As String = ""
-            Dim rsData As New ADODB.Recordset
             ' Build a Records to find out if this opIDion is granted
             strSql = "SELECT s3SECURITYACCESS.USERID, s3SECURITYBUTTONS.bBUTTONNAME, s3SECURITYBUTTONS.bBUTTONSYSNAME, s3SECURITYFORMS.sSCREENNAME, s3SECURITYFORMS.sFORMNAME, s3SECURITYMODULES.mMODULENAME FROM s3SECURITYFORMS LEFT OUTER JOIN s3SECURITYMODULES ON s3SECURITYFORMS.mMODULEID = s3SECURITYMODULES.SYSID RIGHT OUTER JOIN s3SECURITYBUTTONS ON s3SECURITYFORMS.SYSID = s3SECURITYBUTTONS.fFORMID RIGHT OUTER JOIN s3SECURITYACCESS ON s3SECURITYBUTTONS.SYSID = s3SECURITYACCESS.oOPTIONID WHERE s3SECURITYACCESS.USERID = " & Str(myDad.UserId)
 
@@ -145,7 +146,7 @@ Partial Public Class frmUserShorts
                 rsData.MoveFirst()
                 Do While Not rsData.EOF
                     ' You have access
-                    If lvScreens.SelectedItems(0).SubItems(2).Text = rsData.Fields("sFORMNAME").Value Then
+                    If Not IsDBNull(rsData.Fields("sFORMNAME").Value) AndAlso lvScreens.SelectedItems(0).SubItems(2).Text = rsData.Fields("sFORMNAME").Value Then
                         myGrant = True
                         Exit Do
                     End If
@@ -157,6 +158,8 @@ Partial Public Class frmUserShorts
             ' errors read as no access.
             Return myGrant
         Catch ex As Exception
+        Finally
+            If rsData.State = ADODB.ObjectStateEnum.adStateOpen Then rsData.Close()
         End Try
     End Function
     Private Sub bRemoveRights_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bRemoveRights.Click
