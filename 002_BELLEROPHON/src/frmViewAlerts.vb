@@ -26,6 +26,7 @@ Public Class frmViewAlerts
         myForm.myDad = myDad
         myForm.getDetails(e.Appointment.StatusId)
         myForm.ShowDialog()
+        myForm.Dispose()
         Timer1.Enabled = True
         ' Handled stops the scheduler from showing its own edit form.
         e.Handled = True
@@ -81,6 +82,7 @@ Public Class frmViewAlerts
         Dim rsData As ADODB.Recordset
         Dim mySql As String
         SchedulerStorage1.Appointments.Clear()
+        iNumAlerts = 0
         SchedulerControl1.ActiveViewType = SchedulerViewType.Timeline
 
         ' Saved so a status filter change can rebuild the same scope with a different `open`.
@@ -141,9 +143,9 @@ Public Class frmViewAlerts
             whereClause += " agTASKADMIN ON agTASKASSIGN.sysTaskAdmin = agTASKADMIN.sysTaskAdmin ON s3STAFF.SYSID = agALERTS.sysStaffID AND "
             whereClause += " s3STAFF.SYSID = agTASKASSIGN.sysStaffID INNER JOIN"
             whereClause += " s3CUSTOMER ON agTASKASSIGN.iCustID = s3CUSTOMER.SYSID"
-            ' The clause argument is not used in this branch. The customer filter extends the
+            ' The clause argument follows the customer filter in this branch. The customer filter extends the
             ' s3CUSTOMER join condition, and custID is an Integer, so no quoting is needed.
-            whereClause &= " AND agTASKASSIGN.iCustID = " & custID & open
+            whereClause &= " AND agTASKASSIGN.iCustID = " & custID & clause & open
         End If
 
         mySql &= whereClause
@@ -191,6 +193,7 @@ Public Class frmViewAlerts
                 app.StatusId = rsData.Fields("sysAlertID").Value
 
                 SchedulerStorage1.Appointments.Add(app)
+                iNumAlerts += 1
                 ' There is no ORDER BY, so the calendar jumps to the start of whichever row the
                 ' database returned last.
                 newDate = app.Start
@@ -198,11 +201,11 @@ Public Class frmViewAlerts
                 rsData.MoveNext()
             End While
             SchedulerControl1.GoToDate(newDate)
-            rsData.Close()
 
             lblMessage.Visible = False
             SchedulerControl1.Dock = DockStyle.Fill
         End If
+        rsData.Close()
 
     End Sub
 
@@ -245,7 +248,7 @@ Public Class frmViewAlerts
 
 
             Case "cust"
-                displayAlerts("cust")
+                displayAlerts("")
                 Dim rsData As ADODB.Recordset
                 Dim mySql As String
                 rsData = New ADODB.Recordset
@@ -256,8 +259,9 @@ Public Class frmViewAlerts
                     rsData.MoveFirst()
                     lblMessage.Text = "You are currently viewing the alerts of " & rsData.Fields("name").Value
                 End If
+                rsData.Close()
             Case "viewTasks"
-                displayAlerts(" and systaskassign = " & taskID)
+                displayAlerts(" and agTASKASSIGN.sysTaskAssign = " & taskID)
         End Select
         lblMessage.Text &= System.Environment.NewLine & "There are " & iNumAlerts & " in the calender."
     End Sub
@@ -267,9 +271,9 @@ Public Class frmViewAlerts
         ' This must be set before refreshAlerts so the first load shows only open alerts and
         ' getTasks can trim it off again.
         open = " and agAlerts.Status = 'Open' "
+        lblMessage.Text = ""
         refreshAlerts()
         getTasks()
-        lblMessage.Text = ""
     End Sub
 
     Sub getTasks()
@@ -316,13 +320,14 @@ Public Class frmViewAlerts
         ' At least one row must match, because MoveFirst on an empty recordset raises an error.
         rsData.MoveFirst()
         rvID = rsData.Fields(idField).Value
+        rsData.Close()
         Return rvID
 
     End Function
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-        refreshAlerts()
         lblMessage.Text = ""
+        refreshAlerts()
     End Sub
 
     Private Sub ComboBoxEdit1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit1.SelectedIndexChanged
