@@ -185,7 +185,7 @@ Public Class frmViewAssignedOrds
             ' DISTINCT folds the one-row-per-linked-order join back to one row per scheduled route
             ' and van, since ORDSCHEDID and ASSIGNED are the same for every order on a route.
             ' ASSIGNED counts only type '1' stock on live orders.
-            sSQL = "SELECT DISTINCT s3DISPSCHEDULEDROUTES.SYSID, s3DISPROUTES.rROUTENAME AS ROUTENAME, s3DISPSCHEDULEDROUTES.dDATE AS DATE, s3DISPROUTES.rROUTEDESC AS ROUTEDESC, s3DISPROUTES.rROUTECAPACITY AS ROUTECAPACITY, s3DISPSCHEDULEDROUTES.dROUTEID AS ROUTEID, s3DISPROUTESCHEDID.sSCHEDID AS SCHEDID, s3DISPROUTESCHED.sWEEK, s3DISPROUTESCHED.sBIWEEK, s3DISPROUTESCHED.sMONTH, s3DISPROUTESCHED.sONEOFF, s3DISPVANS.vNAME AS VANNAME, s3DISPVANS.vCAPACITY AS VANCAPACITY, s3DISPSCHEDVANS_1.vVANID AS VANID, ISNULL(s3ORDERSCHEDROUTES_1.oSCHEDROUTEID, '0') AS ORDSCHEDID, s3DISPROUTES.SYSID AS MAINROUTEID, ISNULL((SELECT SUM(s3ORDERDETAIL.sQTY) AS QTY FROM s3ORDERS LEFT OUTER JOIN s3ORDERSTATUS ON s3ORDERS.ORDSTATUS = s3ORDERSTATUS.SYSID RIGHT OUTER JOIN s3ORDERSCHEDROUTES ON s3ORDERS.SYSID = s3ORDERSCHEDROUTES.oORDERID LEFT OUTER JOIN s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID RIGHT OUTER JOIN s3ORDERDETAIL ON s3STOCKDESCRIPTION.sSTOCKID = s3ORDERDETAIL.sITEM ON s3ORDERSCHEDROUTES.oORDERID = s3ORDERDETAIL.sORDERID LEFT OUTER JOIN s3DISPSCHEDVANS ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDVANS.vSCHEDROUTEID WHERE (s3STOCKTYPES.sTYPECODE = '1') AND (s3ORDERSTATUS.SYSID = " & cnstLIVEORDER & ") AND (s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3ORDERSCHEDROUTES_1.oSCHEDROUTEID) GROUP BY s3ORDERSCHEDROUTES.oSCHEDROUTEID), 0) AS ASSIGNED FROM s3DISPROUTESCHED RIGHT OUTER JOIN s3DISPROUTESCHEDID ON s3DISPROUTESCHED.sROUTEID = s3DISPROUTESCHEDID.SYSID LEFT OUTER JOIN s3DISPROUTES ON s3DISPROUTESCHEDID.sSCHEDID = s3DISPROUTES.SYSID RIGHT OUTER JOIN s3DISPSCHEDVANS AS s3DISPSCHEDVANS_1 RIGHT OUTER JOIN s3ORDERSCHEDROUTES AS s3ORDERSCHEDROUTES_1 RIGHT OUTER JOIN s3DISPSCHEDULEDROUTES ON s3ORDERSCHEDROUTES_1.oSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID ON s3DISPSCHEDVANS_1.vSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID LEFT OUTER JOIN s3DISPVANS ON s3DISPSCHEDVANS_1.vVANID = s3DISPVANS.SYSID WHERE "
+            sSQL = "SELECT DISTINCT s3DISPSCHEDULEDROUTES.SYSID, s3DISPROUTES.rROUTENAME AS ROUTENAME, s3DISPSCHEDULEDROUTES.dDATE AS DATE, s3DISPROUTES.rROUTEDESC AS ROUTEDESC, s3DISPROUTES.rROUTECAPACITY AS ROUTECAPACITY, s3DISPSCHEDULEDROUTES.dROUTEID AS ROUTEID, s3DISPROUTESCHEDID.sSCHEDID AS SCHEDID, s3DISPROUTESCHED.sWEEK, s3DISPROUTESCHED.sBIWEEK, s3DISPROUTESCHED.sMONTH, s3DISPROUTESCHED.sONEOFF, s3DISPVANS.vNAME AS VANNAME, s3DISPVANS.vCAPACITY AS VANCAPACITY, s3DISPSCHEDVANS_1.vVANID AS VANID, ISNULL(s3ORDERSCHEDROUTES_1.oSCHEDROUTEID, '0') AS ORDSCHEDID, s3DISPROUTES.SYSID AS MAINROUTEID, ISNULL((SELECT SUM(s3ORDERDETAIL.sQTY) AS QTY FROM s3ORDERS LEFT OUTER JOIN s3ORDERSTATUS ON s3ORDERS.ORDSTATUS = s3ORDERSTATUS.SYSID RIGHT OUTER JOIN s3ORDERSCHEDROUTES ON s3ORDERS.SYSID = s3ORDERSCHEDROUTES.oORDERID LEFT OUTER JOIN s3STOCKDESCRIPTION LEFT OUTER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID RIGHT OUTER JOIN s3ORDERDETAIL ON s3STOCKDESCRIPTION.sSTOCKID = s3ORDERDETAIL.sITEM ON s3ORDERSCHEDROUTES.oORDERID = s3ORDERDETAIL.sORDERID LEFT OUTER JOIN s3DISPSCHEDVANS ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDVANS.vSCHEDROUTEID AND s3DISPSCHEDVANS.vVANID = s3DISPSCHEDVANS_1.vVANID WHERE (s3STOCKTYPES.sTYPECODE = '1') AND (s3ORDERSTATUS.SYSID = " & cnstLIVEORDER & ") AND (s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3ORDERSCHEDROUTES_1.oSCHEDROUTEID) GROUP BY s3ORDERSCHEDROUTES.oSCHEDROUTEID), 0) AS ASSIGNED FROM s3DISPROUTESCHED RIGHT OUTER JOIN s3DISPROUTESCHEDID ON s3DISPROUTESCHED.sROUTEID = s3DISPROUTESCHEDID.SYSID LEFT OUTER JOIN s3DISPROUTES ON s3DISPROUTESCHEDID.sSCHEDID = s3DISPROUTES.SYSID RIGHT OUTER JOIN s3DISPSCHEDVANS AS s3DISPSCHEDVANS_1 RIGHT OUTER JOIN s3ORDERSCHEDROUTES AS s3ORDERSCHEDROUTES_1 RIGHT OUTER JOIN s3DISPSCHEDULEDROUTES ON s3ORDERSCHEDROUTES_1.oSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID ON s3DISPSCHEDVANS_1.vSCHEDROUTEID = s3DISPSCHEDULEDROUTES.SYSID ON s3DISPROUTESCHEDID.SYSID = s3DISPSCHEDULEDROUTES.dROUTEID LEFT OUTER JOIN s3DISPVANS ON s3DISPSCHEDVANS_1.vVANID = s3DISPVANS.SYSID WHERE "
             ' Routes with no named van, or with rENABLED not 'True', are left out.
             sSQL = sSQL & myFilter & " AND (s3DISPVANS.vNAME <> '') AND s3DISPROUTES.rENABLED='True' ORDER BY DATE"
 
@@ -408,6 +408,7 @@ Public Class frmViewAssignedOrds
 
             Dim myOleCmd As New OleDb.OleDbCommand()
             Dim myString As String
+            Dim bDone As Boolean = False
 
             With myDad
 
@@ -430,6 +431,7 @@ Public Class frmViewAssignedOrds
                     myOleCmd.ExecuteScalar()
 
                     UpdateUserModified(myOrdNo)
+                    bDone = True
 
                 Catch ex As Exception
                     cMsgBoxOK("Ok", "There was an Error UnAssigning the Order.", "Error", False, False)
@@ -441,7 +443,7 @@ Public Class frmViewAssignedOrds
                 btnRefreshSchedRoutes.PerformClick()
                 btnDeleteRoute.Enabled = False
                 btnUpdateOrd.Enabled = False
-                cMsgBoxOK("Ok", "The Scheduled Route was Removed from the Order." & vbCrLf & "The Order is now UnAssigned.", "Delete Confirmed", False, False)
+                If bDone Then cMsgBoxOK("Ok", "The Scheduled Route was Removed from the Order." & vbCrLf & "The Order is now UnAssigned.", "Delete Confirmed", False, False)
 
             End With
 
@@ -593,6 +595,7 @@ Public Class frmViewAssignedOrds
 
                 Dim myOleCmd As New OleDb.OleDbCommand()
                 Dim myString, myStrNotes As String
+                Dim bDone As Boolean = False
 
                 With myDad
 
@@ -632,6 +635,7 @@ Public Class frmViewAssignedOrds
                         myOleCmd.ExecuteScalar()
 
                         UpdateUserModified(myOrdNo)
+                        bDone = True
 
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "There was an Error ReAssigning the Order with the Selected Scheduled Route.", "Error", False, False)
@@ -642,8 +646,10 @@ Public Class frmViewAssignedOrds
                     btnRefreshSchedRoutes.PerformClick()
                     btnDeleteRoute.Enabled = False
                     btnUpdateOrd.Enabled = False
-                    ChangeLinkedInternalOrds(myOrdNo, False, myDad)
-                    cMsgBoxOK("Ok", "The Order was ReAssigned with the Selected Scheduled Route.", "ReAssignment Confirmed", False, False)
+                    If bDone Then
+                        ChangeLinkedInternalOrds(myOrdNo, False, myDad)
+                        cMsgBoxOK("Ok", "The Order was ReAssigned with the Selected Scheduled Route.", "ReAssignment Confirmed", False, False)
+                    End If
 
                 End With
             Else
@@ -868,7 +874,7 @@ Public Class frmViewAssignedOrds
     ''' </summary>
     Private Function GetDelPostcode(ByVal cONO As String) As String
 
-        Dim rsInfo As ADODB.Recordset
+        Dim rsInfo As ADODB.Recordset = Nothing
         Dim strDelPost As String = ""
 
         Try
@@ -877,7 +883,7 @@ Public Class frmViewAssignedOrds
             strDelPost = rsInfo.Fields("POSTCODE").Value.ToString
             rsInfo.Close()
         Catch ex As Exception
-
+            If rsInfo IsNot Nothing AndAlso rsInfo.State = ADODB.ObjectStateEnum.adStateOpen Then rsInfo.Close()
         End Try
         Return strDelPost
 
@@ -897,8 +903,8 @@ Public Class frmViewAssignedOrds
         If rsData.RecordCount > 0 Then
             myNE.N = rsData.Fields("GRN").Value
             myNE.E = rsData.Fields("GRE").Value
-            rsData.Close()
         End If
+        rsData.Close()
 
         Return myNE
 
