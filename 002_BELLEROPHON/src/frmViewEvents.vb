@@ -47,8 +47,14 @@ Public Class frmViewEvents
         End If
         myRecordset.ActiveConnection = myDad.myConnection
         myRecordset.Open(myString)
+        If myRecordset.EOF Then
+            myRecordset.Close()
+            Return -1
+        End If
         myRecordset.MoveFirst()
-        Return CInt(myRecordset.Fields(idField).Value)
+        Dim myID As Integer = CInt(myRecordset.Fields(idField).Value)
+        myRecordset.Close()
+        Return myID
     End Function
     Private Sub frmViewEvents_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Items are cleared first so a second load does not duplicate the names.
