@@ -26,7 +26,7 @@ Partial Public Class frmViewTasks
         Dim myRec As New ADODB.Recordset
         myRec.ActiveConnection = myDad.myConnection
         myRec.Open(findTaskSQL)
-        myRec.MoveNext()
+        If Not myRec.EOF Then myRec.MoveNext()
         Do Until myRec.EOF = True
             myRec.MoveNext()
         Loop
@@ -45,10 +45,12 @@ Partial Public Class frmViewTasks
         myRec.ActiveConnection = myDad.myConnection
         myRec.Open(mySQL)
         If myRec.EOF Then
+            myRec.Close()
             Return 0
         Else
             myRec.MoveFirst()
             getID = CInt(FixNullInt(myRec.Fields(idField).Value))
+            myRec.Close()
         End If
     End Function
 
