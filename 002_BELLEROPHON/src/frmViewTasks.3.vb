@@ -231,8 +231,6 @@ Partial Public Class frmViewTasks
                 findTaskSQL = strSQL2
             End If
 
-            findTaskSQL = strSQL2
-
             Dim ds As New DataSet
             Dim bFound As Boolean = False
 
