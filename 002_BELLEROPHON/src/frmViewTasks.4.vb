@@ -86,7 +86,7 @@ Partial Public Class frmViewTasks
             pnlDesc.Visible = True
             ' This runs after the Open/else block, so it decides the final visibility of these
             ' four controls. They are hidden only for Closed, and every other status shows them.
-            If rowV("Status") = "Closed" Then
+            If status = "Closed" Then
                 LabelControl11.Visible = False
                 SimpleButton1.Visible = False
                 SimpleButton8.Visible = False
@@ -124,6 +124,8 @@ Partial Public Class frmViewTasks
 
             ' If no staff match, both combo lists stay as they were.
             If Not rs1.EOF Then
+                Me.cbTaskEsc.Properties.Items.Clear()
+                Me.cbTaskAss.Properties.Items.Clear()
                 rs1.MoveFirst()
                 While Not rs1.EOF
                     Me.cbTaskEsc.Properties.Items.Add(rs1("forename").Value & " " & rs1("surname").value)
@@ -137,9 +139,8 @@ Partial Public Class frmViewTasks
             ' department appears in CRMEXTTYPE never see the child grid.
             If rowV("iChildTask").ToString.Length > 0 Then
                 If CInt(rowV("iChildTask")) > 0 Then
-                    ' myCRMExtType is loaded by nextCustomer, which runs at the end of this
-                    ' method. This check therefore sees the value from the previous call, and on
-                    ' the first call the field has not been set yet.
+                    ' myCRMExtType is loaded here, before the check, so the current value is used.
+                    myCRMExtType = GetText("sVAL", "s3ZCONST", "NAME='CRMEXTTYPE'", myDad)
                     If InStr(myCRMExtType, myDad.UserDept, CompareMethod.Text) > 0 Then
                         pnlDesc.Visible = True
                         Me.grdChildTasks.Visible = False
@@ -211,7 +212,8 @@ Partial Public Class frmViewTasks
             Dim fixStatus As String = FixNull(styleView.GetRowCellDisplayText(e.RowHandle, styleView.Columns("Fix Status")))
             Dim childTaskText As String = FixNull(styleView.GetRowCellDisplayText(e.RowHandle, _
                     (styleView.Columns("iChildTask"))))
-            Dim assignedDate As Date = CDate(FixNull(styleView.GetRowCellDisplayText(e.RowHandle, (styleView.Columns("Completion Date")))))
+            Dim completionText As String = FixNull(styleView.GetRowCellDisplayText(e.RowHandle, (styleView.Columns("Completion Date"))))
+            Dim assignedDate As Date = If(completionText = "", Date.MaxValue, CDate(completionText))
             Dim status As String = ""
 
             Dim childTask As Integer
