@@ -131,6 +131,7 @@ Partial Public Class frmViewTasks
                         rr2.Close()
 
                     Else
+                        rr2.Close()
                         Dim rr3 As Recordset
                         rr3 = New Recordset
                         rr3.ActiveConnection = myDad.myConnection
@@ -251,7 +252,7 @@ Partial Public Class frmViewTasks
                         ' childTaskID, the rule id, not the new assignment id.
                         sSQL = "UPDATE AGCAMPAIGNS SET SYSCURRTASKID = " & iNewSeed & " WHERE SYSCAMPAIGNID = " & iCampaignID & ";"
                         sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'Task " & Replace(sTaskName, "'", "''") & " completed (successfully).'," & myDad.UserId & ");"
-                        sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(cName, "'", "''") & " raised and assigned to " & Replace(assignedTo, "'", "''") & "'," & myDad.UserId & ");"
+                        sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(cName, "'", "''") & " raised and assigned to " & Replace(GetText("forename + ' ' + surname", "s3Staff", "sysid = " & iStaffID, myDad), "'", "''") & "'," & myDad.UserId & ");"
                         cmd.Connection = myDad.myOleConnection
                         cmd.CommandText = sSQL
                         cmd.ExecuteScalar()
@@ -319,6 +320,7 @@ Partial Public Class frmViewTasks
 
             End If
 
+            rss.Close()
         Else
             cMsgBoxOK("OK", "There are no tasks linked to this task.", "Task Finished", False, True)
             Dim cmdClose As OleDbCommand
@@ -367,6 +369,7 @@ Partial Public Class frmViewTasks
         End If
 
         rChildTask.Close()
+        iCustID = FixNullInt(getID("AGTASKASSIGN", "SYSTASKASSIGN", taskID, "ICUSTID"))
         ' Selection is reset to the first row before the reload, so the details shown come from
         ' that row.
         GridView1.SelectRow(0)
@@ -375,9 +378,9 @@ Partial Public Class frmViewTasks
         displayTaskInfo()
         Dim i As Integer
 
-        ' In the no-successor branch iCustID is still 0 at this point, so the count is filtered on
-        ' 0.
-        i = myCustScreen.numFound("agtaskassign, s3customer", "iCustID", "sysid = icustid and sstatus = 'Open' and customerno = " & iCustID)
+        ' The count is filtered on the customer of the completed task, read from its assignment
+        ' row.
+        i = myCustScreen.numFound("agtaskassign, s3customer", "iCustID", "sysid = icustid and sstatus = 'Open' and icustid = " & iCustID)
         myCustScreen.xtpTasks.Text = "Customer Tasks (" & i & ")"
 
         Cursor.Current = Cursors.Arrow
