@@ -231,7 +231,7 @@ Partial Public Class frmViewTasks
 
                         newTaskSQL = "UPDATE AGCAMPAIGNS SET SYSCURRTASKID = " & newTaskID & " WHERE SYSCAMPAIGNID = " & SysCampaignID & ";"
                         newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'Task " & Replace(tmpSTR, "'", "''") & " completed (failure).'," & myDad.UserId & ");"
-                        newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(TaskName, "'", "''") & " raised and assigned to " & Replace(assignedTo, "'", "''") & "'," & myDad.UserId & ");"
+                        newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(TaskName, "'", "''") & " raised and assigned to " & Replace(GetText("forename + ' ' + surname", "s3Staff", "sysid = " & assignID, myDad), "'", "''") & "'," & myDad.UserId & ");"
 
                         cmdNewTask.Connection = myDad.myOleConnection
                         cmdNewTask.CommandText = newTaskSQL
@@ -290,6 +290,7 @@ Partial Public Class frmViewTasks
                     cMsgBoxOK("OK", "Error adding child failure task.", "Error", True, True)
                 End Try
             End If
+            myRS2.Close()
         Else
             Dim cmdUpdateTask As New OleDb.OleDbCommand
             Dim SQLupdateTask As String
@@ -325,6 +326,7 @@ Partial Public Class frmViewTasks
             cMsgBoxOK("OK", "There are no tasks linked to this task.", "Task Finished", False, True)
         End If
         myRecordset.Close()
+        CustNo = getID("AGTASKASSIGN", "SYSTASKASSIGN", taskID, "ICUSTID")
         ' Selection resets to the first row before the reload; the refresh button later restores
         ' focus from selectedRow.
         GridView1.SelectRow(0)
@@ -333,7 +335,7 @@ Partial Public Class frmViewTasks
         displayTaskInfo()
         Dim myCount As Integer
         ' Refreshes the open-task count on the customer screen's tab.
-        myCount = myCustScreen.numFound("agtaskassign, s3customer", "iCustID", "sysid = icustid and sstatus = 'Open' and customerno = " & CustNo)
+        myCount = myCustScreen.numFound("agtaskassign, s3customer", "iCustID", "sysid = icustid and sstatus = 'Open' and icustid = " & CustNo)
         myCustScreen.xtpTasks.Text = "Customer Tasks (" & myCount & ")"
         Cursor.Current = Cursors.Arrow
     End Sub
@@ -350,7 +352,7 @@ Partial Public Class frmViewTasks
                 ' line, so the newest note comes first.
                 txtTaskNotes.Text = Date.Now & " - " & myDad.UserName & Environment.NewLine & "--------------------------" & Environment.NewLine & MemoEdit4.Text
             Else
-                txtTaskNotes.Text = Date.Now & " - " & myDad.UserName & Environment.NewLine & "--------------------------" & Environment.NewLine & MemoEdit4.Text & txtTaskNotes.Text & Environment.NewLine
+                txtTaskNotes.Text = Date.Now & " - " & myDad.UserName & Environment.NewLine & "--------------------------" & Environment.NewLine & MemoEdit4.Text & Environment.NewLine & txtTaskNotes.Text
             End If
             strSQL = "Update agTaskAssign set sNotes = '" & CheckString(txtTaskNotes.Text) & "' where sysTaskAssign = " & taskID
             Try
