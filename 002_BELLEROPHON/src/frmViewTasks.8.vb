@@ -224,6 +224,7 @@ Partial Public Class frmViewTasks
                         ' Only the first matching row decides On Stop, and "Y" blocks the P.O.
                         ' form.
                         If rsTmp2.Fields("ONSTOP").Value = "Y" Then bContinue2 = True
+                        rsTmp2.Close()
 
                         If bContinue2 Then
                             Call cMsgBoxOK("OK", "Your account is On Stop. Please contact your Line Manager for further details", "Error", False, False)
@@ -306,6 +307,7 @@ Partial Public Class frmViewTasks
 
 
                         If rsTmp2.Fields("ONSTOP").Value = "Y" Then bContinue2 = True
+                        rsTmp2.Close()
 
                         If bContinue2 Then
                             Call cMsgBoxOK("OK", "Your account is On Stop. Please contact your Line Manager for further details", "Error", False, False)
@@ -537,7 +539,7 @@ Partial Public Class frmViewTasks
                         PrintReport(getDocumentName(taskID), paramList, myDad, Nothing, True, "")
                     End If
                 Catch ex As Exception
-
+                    cMsgBoxOK("OK", "Error sending report for customer " & p.sValue & ".", "Error", True, False)
                 End Try
 
                 rs1.MoveNext()
