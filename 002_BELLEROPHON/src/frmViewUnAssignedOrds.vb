@@ -177,7 +177,7 @@ Public Class frmViewUnAssignedOrds
             _strSQL = _strSQL & "s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE = s3STOCKTYPES.SYSID RIGHT OUTER JOIN "
             _strSQL = _strSQL & "s3ORDERDETAIL ON s3STOCKDESCRIPTION.sSTOCKID = s3ORDERDETAIL.sITEM ON "
             _strSQL = _strSQL & "s3ORDERSCHEDROUTES.oORDERID = s3ORDERDETAIL.sORDERID LEFT OUTER JOIN "
-            _strSQL = _strSQL & "s3DISPSCHEDVANS ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDVANS.vSCHEDROUTEID "
+            _strSQL = _strSQL & "s3DISPSCHEDVANS ON s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3DISPSCHEDVANS.vSCHEDROUTEID AND s3DISPSCHEDVANS.vVANID = s3DISPSCHEDVANS_1.vVANID "
             _strSQL = _strSQL & "WHERE (s3STOCKTYPES.sTYPECODE = '1') AND (s3ORDERSTATUS.SYSID = " & cnstLIVEORDER & ") "
             _strSQL = _strSQL & "AND (s3ORDERSCHEDROUTES.oSCHEDROUTEID = s3ORDERSCHEDROUTES_1.oSCHEDROUTEID) "
             _strSQL = _strSQL & "GROUP BY s3ORDERSCHEDROUTES.oSCHEDROUTEID), 0) AS ASSIGNED "
@@ -525,6 +525,7 @@ Public Class frmViewUnAssignedOrds
                 Dim myOrdSchedRouteID As Long
                 Dim MyID As Long
                 Dim myActDate As Date
+                Dim myDone As Boolean = False
                 With myDad
                     Try
                         MyID = GetNewSeed(myDad)
@@ -557,6 +558,7 @@ Public Class frmViewUnAssignedOrds
                             myCmd.Connection = .myOleConnection
                             myCmd.ExecuteScalar()
                         End If
+                        myDone = True
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "There was an Error Assigning the Order with the Selected Scheduled Route.", "Error", False, False)
                     End Try
@@ -566,7 +568,7 @@ Public Class frmViewUnAssignedOrds
                     btnRefreshOrders.PerformClick()
                     btnRefreshSchedRoutes.PerformClick()
                     btnUpdateOrd.Enabled = False
-                    cMsgBoxOK("Ok", "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List.", "Assignment Confirmed", False, False)
+                    If myDone Then cMsgBoxOK("Ok", "The Order was Assigned with the Selected Scheduled Route and will now appear in the Assiged Orders List.", "Assignment Confirmed", False, False)
                 End With
             Else
                 cMsgBoxOK("Ok", "You are trying to add " & myUnits.ToString & " units when there are only " & myAllowed.ToString & " units left to add. Either increase Van Capacity or Assign the Order to another Scheduled Route.", "Capacity of Van Reached", False, False)
@@ -752,23 +754,25 @@ Public Class frmViewUnAssignedOrds
     End Sub
 
     ''' <summary>
-    ''' Returns "" when the order has no address flagged DELIVERY='Y'. In that case MoveFirst on the
-    ''' empty set throws and the catch swallows it.
+    ''' Returns "" when the order has no address flagged DELIVERY='Y'. In that case the empty set is
+    ''' closed without being read.
     ''' </summary>
     Private Function GetDelPostcode(ByVal cONO As String) As String
         GetDelPostcode = ""
         Try
             Dim myRs As ADODB.Recordset
             myRs = GetData("s3CUSTOMERADDRESSES RIGHT OUTER JOIN s3ORDERS ON s3CUSTOMERADDRESSES.SYSID = s3ORDERS.DELADDID", "POSTCODE", "s3ORDERS.SYSID=" & cONO & " AND s3CUSTOMERADDRESSES.DELIVERY='Y'")
-            myRs.MoveFirst()
-            GetDelPostcode = myRs.Fields("POSTCODE").Value.ToString
+            If myRs.RecordCount > 0 Then
+                myRs.MoveFirst()
+                GetDelPostcode = myRs.Fields("POSTCODE").Value.ToString
+            End If
             myRs.Close()
         Catch ex As Exception
         End Try
     End Function
 
     ''' <summary>
-    ''' Returns 0,0 when the postcode isn't in s3UKPOST or both grid columns are blank.
+    ''' Returns 0,0 when the postcode isn't in s3UKPOST or either grid column is blank.
     ''' </summary>
     Private Function GetNorthEast(ByVal sPostCode As String) As s3GBCode.GRIDREF
         Dim myRs As New ADODB.Recordset
@@ -777,7 +781,7 @@ Public Class frmViewUnAssignedOrds
         Dim T As String = "SELECT * FROM s3UKPOST WHERE PCD='" & Replace(sPostCode, "'", "''") & "'"
         myRs.Open(T, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRs.RecordCount > 0 Then
-            If Trim(myRs.Fields("GRN").Value) <> "" Or (Trim(myRs.Fields("GRE").Value) <> "") Then
+            If Trim(FixNull(myRs.Fields("GRN").Value)) <> "" And (Trim(FixNull(myRs.Fields("GRE").Value)) <> "") Then
                 GetNorthEast.N = myRs.Fields("GRN").Value
                 GetNorthEast.E = myRs.Fields("GRE").Value
             End If
@@ -875,6 +879,7 @@ Public Class frmViewUnAssignedOrds
             If myrs.RecordCount > 0 Then
                 txtIntNote.Text = FixNull(myrs.Fields("sNOTES2").Value)
             End If
+            myrs.Close()
             pIntNotes.Visible = True
         End If
 
