@@ -386,8 +386,8 @@ Partial Public Class frmWebOrdSetup
         Dim sSQL As String = ""
 
         mycompany = New Recordset
-        ' Only the first settings record is read. With no record, the check boxes keep their
-        ' current state.
+        ' Only the first settings record is read. With no record, the check boxes are
+        ' cleared.
         sSQL = "SELECT TOP 1 * FROM agWEBUSERSETTINGS WHERE iUSERID=" & sUserID
         mycompany.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
@@ -395,6 +395,9 @@ Partial Public Class frmWebOrdSetup
             If mycompany.RecordCount > 0 Then
                 chkReadOnly.Checked = mycompany.Fields("bREADONLY").Value
                 chkViewPrice.Checked = mycompany.Fields("bVIEWPRICE").Value
+            Else
+                chkReadOnly.Checked = False
+                chkViewPrice.Checked = False
             End If
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error populating the user Bellerophon LIVE user settings.", "Error", False, False)
