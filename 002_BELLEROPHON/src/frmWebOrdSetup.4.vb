@@ -150,7 +150,7 @@ Partial Public Class frmWebOrdSetup
 
     Private Sub gvWebUsers_CellValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvWebUsers.CellValueChanging
         If e.Column.Name = "colUser" Then
-            gvWebUsers.OptionsBehavior.Editable = False
+            e.Column.OptionsColumn.AllowEdit = False
         End If
 
         gvWebUsers.OptionsBehavior.Editable = True
