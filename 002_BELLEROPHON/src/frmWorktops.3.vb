@@ -72,7 +72,7 @@ Partial Public Class frmWorktops
                         hPicto.BackColor = Color.FromArgb(.Fields("cCOLOR").Value)
                     Catch myExcept As Exception
                     End Try
-                    With Color.FromArgb(.Fields("cCOLOR").Value)
+                    With hPicto.BackColor
 
                         ' GetBrightness is in the range 0 to 1. Tiles darker than 0.25 get white
                         ' text.
@@ -188,7 +188,7 @@ Partial Public Class frmWorktops
                             Dim Rtotal As Double = 0
                             Dim LStg As String = ""
                             For ix As Integer = 0 To myBIt.Items.Count - 1
-                                If InStr(myBIt.Items(ix), ":") > 0 And InStr(myBIt.Items(ix), "Off") < 1 Then
+                                If InStr(myBIt.Items(ix), ":") > 0 And Mid(myBIt.Items(ix), 1, 3) <> "Off" Then
                                     ' Collect the order references of all cuts on this tile as a
                                     ' comma-separated list. Example: "1500.00 :X SO1234     | k"
                                     ' yields "1234".
@@ -251,7 +251,7 @@ Partial Public Class frmWorktops
             Catch myExcept As Exception
             End Try
 
-            .Close()
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
         End With
     End Sub
 
