@@ -99,7 +99,7 @@ Partial Public Class frmWorktops
 
                 End Try
 
-                Dim acc As Color = Color.FromArgb(rec.Fields("cCOLOR").Value)
+                Dim acc As Color = alist.BackColor
 
                 ' Dark colours get white text so the list stays readable.
                 If acc.GetBrightness > 0.25 Then alist.ForeColor = Color.Black Else alist.ForeColor = Color.White
@@ -257,7 +257,7 @@ Partial Public Class frmWorktops
                         For y = 0 To lIST.Items.Count - 1
 
 
-                            If InStr(lIST.Items(y), ":") > 0 And InStr(lIST.Items(y), "Off") < 1 Then
+                            If InStr(lIST.Items(y), ":") > 0 And Mid(lIST.Items(y), 1, 3) <> "Off" Then
                                 ' This takes the order number between "SO" and "|", trimmed, as a
                                 ' comma-separated list.
                                 builder = builder & Trim(Mid(lIST.Items(y), InStr(lIST.Items(y), "SO") + 2, InStr(lIST.Items(y), "|") - (InStr(lIST.Items(y), "SO") + 3))) & ","
@@ -338,7 +338,7 @@ Partial Public Class frmWorktops
         End Try
 
 
-        rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
 
     End Sub
