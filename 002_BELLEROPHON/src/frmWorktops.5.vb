@@ -41,10 +41,10 @@ Partial Public Class frmWorktops
 
                 Next
                 ' Best fit: the piece goes to the box that would be left with the smallest
-                ' positive remainder. With 2950 usable, 2000 used and a 900 piece, 50 is left. A
-                ' piece that exactly fills a box (remainder 0) opens a new stock length.
+                ' remainder. With 2950 usable, 2000 used and a 900 piece, 50 is left. A piece
+                ' that exactly fills a box (remainder 0) goes in that box.
                 LenTotal = OffCut - (ItemCount + myLength)
-                If LenTotal > 0 And LenTotal < mySmall Then
+                If LenTotal >= 0 And LenTotal < mySmall Then
                     myTarget = myList
                     mySmall = LenTotal
                 End If
@@ -64,11 +64,14 @@ Partial Public Class frmWorktops
                 End Try
                 ' Light colours get black text and dark colours get white text. The cut-off is
                 ' brightness 0.25.
-                If Color.FromArgb(Val(myItem.SubItems(3).Text)).GetBrightness > 0.25 Then
-                    myCol.ForeColor = Color.Black
-                Else
-                    myCol.ForeColor = Color.White
-                End If
+                Try
+                    If Color.FromArgb(Val(myItem.SubItems(3).Text)).GetBrightness > 0.25 Then
+                        myCol.ForeColor = Color.Black
+                    Else
+                        myCol.ForeColor = Color.White
+                    End If
+                Catch ex As Exception
+                End Try
                 myCol.Name = myItem.SubItems(4).Text & myItem.SubItems(5).Text
                 myCol.Font = New Font(lvData.Font, FontStyle.Bold)
                 ' Entry format is "length :text SOorder     | item name". Later parsing depends on
@@ -191,7 +194,7 @@ Partial Public Class frmWorktops
                     For jlk As Integer = 0 To myList.Items.Count - 1 Step 1
                         ' Counts only piece entries. Lines with no ":" and the "Off Cut:" lines
                         ' are left out.
-                        If InStr(myList.Items(jlk), ":") > 0 And InStr(myList.Items(jlk), "Off") < 1 Then
+                        If InStr(myList.Items(jlk), ":") > 0 And Mid(myList.Items(jlk), 1, 3) <> "Off" Then
                             ' Takes the text between "SO" and "|" as the order number. For example
                             ' "1200.00 :A SO4512     | k1" gives "4512". The numbers are
                             ' comma-joined for the date and type lookups.
@@ -261,6 +264,8 @@ Partial Public Class frmWorktops
         Catch
             s3GBCode.cMsgBoxOK("OK", "Error Contact support quote 0X9243573346", "Error Populating List", True, True)
 
+        Finally
+            If (RecSet.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RecSet.Close()
         End Try
         ' The totals are written even after an error, using whatever was added up before the
         ' failure.
@@ -280,6 +285,10 @@ Partial Public Class frmWorktops
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCompute.Click
         ' Clears the old boxes, otherwise Find would also pick up boxes from the previous run. Any
         ' box already in flpanel1 with a matching name is a candidate when pieces are packed.
+        ' Only the panels a run made are disposed; the designer's barcodes and label stay.
+        For Each old As Panel In flpanel1.Controls.OfType(Of Panel)().ToList()
+            old.Dispose()
+        Next
         flpanel1.Controls.Clear()
         ComputeStock()
         ComputeNew()
