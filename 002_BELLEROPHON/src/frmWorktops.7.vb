@@ -61,7 +61,7 @@ Partial Public Class frmWorktops
                                 myWidth = CDbl(Mid(myWTop.Items(n), InStr(myWTop.Items(n), ":") + 1, 10))
                             End If
                             If InStr(myWTop.Items(n), "Add to Stock") > 0 Then
-                                ' A new offcut goes into stock unused. A failed insert is ignored
+                                ' A new offcut goes into stock unused. A failed insert is reported
                                 ' and the remaining lines still run.
                                 Dim strSQL2 As String = "INSERT INTO s3WORKOFFCUTS (SYSID,LENGTH,COLOUR,PART,USED) VALUES (" & _
                             GetNewSeed(myDad).ToString & "," & myWidth.ToString & "," & myBoxData.myCol.ToString & "," & _
@@ -72,7 +72,7 @@ Partial Public Class frmWorktops
                                     myCmd2.CommandText = strSQL2
                                     myCmd2.ExecuteScalar()
                                 Catch ex As Exception
-
+                                    cMsgBoxOK("OK", "Error on offcut line", "Check offcuts into stock", True, True)
                                 End Try
                             End If
                         Next
@@ -83,6 +83,9 @@ Partial Public Class frmWorktops
                 Loop
                 myRes.Close()
             Catch ex As Exception
+                cMsgBoxOK("OK", "Error checking offcuts into stock", "Check offcuts into stock", True, True)
+            Finally
+                If myRes.State = ADODB.ObjectStateEnum.adStateOpen Then myRes.Close()
             End Try
         End If
 
@@ -120,6 +123,8 @@ Partial Public Class frmWorktops
         frm_gr.ReleaseHdc(dc1)
         ' Both device contexts must be released before either Graphics object is used again.
         bm_gr.ReleaseHdc(dc2)
+        bm_gr.Dispose()
+        frm_gr.Dispose()
 
         ' Return the result.
         Return bm
@@ -195,13 +200,16 @@ Partial Public Class frmWorktops
                 ' One batch code covers the whole save. It is the new code with its first two
                 ' characters replaced by "WB".
                 Dim myBatchCode As String = "WB" & Trim(Mid(GetNewCode(myDad), 3, 20))
+                Dim doneBoxes As New System.Collections.Generic.List(Of String)
                 Do While Not myRes.EOF
                     Dim myWTop As ListBox
                     Dim myCntr As Integer = 0
 
                     ' The first pass covers boards cut from full stock lengths, named our code
                     ' plus supplier code.
-                    Dim myGrp() As Control = flpanel1.Controls.Find(myRes.Fields("sOURCODE").Value.ToString & myRes.Fields("sSUPPCODE").Value.ToString, True)
+                    Dim boxName As String = myRes.Fields("sOURCODE").Value.ToString & myRes.Fields("sSUPPCODE").Value.ToString
+                    Dim myGrp() As Control = flpanel1.Controls.Find(boxName, True)
+                    If doneBoxes.Contains(boxName) Then myGrp = New Control() {} Else doneBoxes.Add(boxName)
                     For myI As Integer = 0 To myGrp.Length - 1
                         myWTop = myGrp(myI)
                         ' A fresh "WT" code per list box, so every line cut from one board shares
@@ -268,7 +276,9 @@ Partial Public Class frmWorktops
                 myRes.MoveFirst()
                 Do While Not myRes.EOF
                     Dim myCntr As Integer = 0
-                    Dim myGrp() As Control = flpanel1.Controls.Find("O" & myRes.Fields("sOURCODE").Value.ToString & myRes.Fields("sSUPPCODE").Value.ToString, True)
+                    Dim boxName As String = "O" & myRes.Fields("sOURCODE").Value.ToString & myRes.Fields("sSUPPCODE").Value.ToString
+                    Dim myGrp() As Control = flpanel1.Controls.Find(boxName, True)
+                    If doneBoxes.Contains(boxName) Then myGrp = New Control() {} Else doneBoxes.Add(boxName)
 
                     For myI As Integer = 0 To myGrp.Length - 1
                         Dim myWTop As ListBox
@@ -293,6 +303,7 @@ Partial Public Class frmWorktops
                                 GetNewSeed(myDad).ToString & ",'" & myBatchCode & "','" & myTopCode & "','" & Format(dtFrom.Value, "MM/dd/yyyy") & "',?" & _
                                 "," & myBoxData.myCol.ToString & "," & myBoxData.myProd.ToString & ",?,'" & Format(dtTo.Value, "MM/dd/yyyy") & "',?,'FALSE',?)"
                                 Dim myCmd2 As New OleDb.OleDbCommand
+                                Dim lineSaved As Boolean = False
                                 Try
                                     myCmd2.Connection = myDad.myOleConnection
                                     myCmd2.CommandText = strSQL2
@@ -301,6 +312,7 @@ Partial Public Class frmWorktops
                                     myCmd2.Parameters.AddWithValue("wORDDET", myDet)
                                     myCmd2.Parameters.AddWithValue("wOFF", myOff)
                                     myCmd2.ExecuteScalar()
+                                    lineSaved = True
                                     strSQL2 = "UPDATE s3ORDERDETAIL SET sWTOPORD='True' WHERE SYSID=?"
                                     myCmd2.Connection = myDad.myOleConnection
                                     myCmd2.CommandText = strSQL2
@@ -310,10 +322,11 @@ Partial Public Class frmWorktops
                                 Catch ex As Exception
                                     cMsgBoxOK("OK", "Error on batch line", "Error Saving Batch", True, True)
                                 End Try
-                                ' This is in its own Try, so the offcut is marked used even when
-                                ' the batch line above failed.
+                                ' The offcut is marked used only when the batch line above was
+                                ' saved.
                                 strSQL2 = "UPDATE s3WORKOFFCUTS SET USED='TRUE' WHERE SYSID=?"
                                 Try
+                                    If Not lineSaved Then Exit Try
                                     myCmd2.CommandText = strSQL2
                                     myCmd2.Parameters.Clear()
                                     myCmd2.Parameters.AddWithValue("SYSID", myOff)
@@ -336,6 +349,8 @@ Partial Public Class frmWorktops
                 cMsgBoxOK("OK", "Success, Batch No: " & myBatchCode, "Saved Batch", False, True)
             Catch ex As Exception
                 cMsgBoxOK("OK", "Error Contact support quote 0XBBTC3568346", "Error Saving Batch", True, True)
+            Finally
+                If myRes.State = ADODB.ObjectStateEnum.adStateOpen Then myRes.Close()
             End Try
         End If
 
