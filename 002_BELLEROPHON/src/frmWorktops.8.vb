@@ -155,6 +155,12 @@ Partial Public Class frmWorktops
         End If
         g.DrawString(myItemDesc, fSi, Brushes.Black, 2, 45)
         g.DrawString(myItemCarc, fSi, Brushes.Black, 2, 49)
+        f.Dispose()
+        fB.Dispose()
+        fSm.Dispose()
+        fSi.Dispose()
+        barcodeImage2.Dispose()
+        barcodeImage3.Dispose()
     End Sub
 
     Private Sub PrintLabelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintLabelsToolStripMenuItem.Click
@@ -197,21 +203,21 @@ Partial Public Class frmWorktops
             Dim myOle As String = "SELECT s3COLOURS.cNAME, s3STOCKDESCRIPTION.sOURCODE, " & _
                 " s3STOCKDESCRIPTION.sSHORTDESC, s3ORDERINFO.sCUSTREF, " & _
                 " s3ORDERINFO.sACTDATE, s3CUSTOMER.NAME,s3ORDERS.SYSID as ORDERNO, " & _
-                "(CASE s3CUSTOMERADDRESSES.ADDRESS1 " & _
-                " WHEN NULL THEN ''" & _
+                "(CASE " & _
+                " WHEN s3CUSTOMERADDRESSES.ADDRESS1 IS NULL THEN ''" & _
                 " ELSE s3CUSTOMERADDRESSES.ADDRESS1+ ',' END " & _
                 " +  " & _
-                "CASE s3CUSTOMERADDRESSES.ADDRESS2 " & _
-                " WHEN NULL THEN ''" & _
+                "CASE " & _
+                " WHEN s3CUSTOMERADDRESSES.ADDRESS2 IS NULL THEN ''" & _
                 " ELSE s3CUSTOMERADDRESSES.ADDRESS2+',' END " & _
-                " + CASE s3CUSTOMERADDRESSES.ADDRESS3 " & _
-                " WHEN NULL THEN ''" & _
+                " + CASE " & _
+                " WHEN s3CUSTOMERADDRESSES.ADDRESS3 IS NULL THEN ''" & _
                 " ELSE s3CUSTOMERADDRESSES.ADDRESS3+ ',' END " & _
-                " + CASE s3CUSTOMERADDRESSES.ADDRESS4 " & _
-                " WHEN NULL THEN ''" & _
+                " + CASE " & _
+                " WHEN s3CUSTOMERADDRESSES.ADDRESS4 IS NULL THEN ''" & _
                 " ELSE s3CUSTOMERADDRESSES.ADDRESS4+ ',' END " & _
-                " + CASE s3CUSTOMERADDRESSES.POSTCODE " & _
-                " WHEN NULL THEN ''" & _
+                " + CASE " & _
+                " WHEN s3CUSTOMERADDRESSES.POSTCODE IS NULL THEN ''" & _
                 " ELSE s3CUSTOMERADDRESSES.POSTCODE END " & _
                 " ) as ADDRESS " & _
                 "FROM  s3ORDERDETAIL INNER JOIN s3STOCKDESCRIPTION " & _
@@ -262,6 +268,7 @@ Partial Public Class frmWorktops
 
                 ' Any failure in lookup or printing shows this message and moves on to the
                 ' next entry.
+                If ReadIE.State > 0 Then ReadIE.Close()
                 s3GBCode.cMsgBoxOK("OK", "Error contact I.T. erX5456", "Error on print", True, True)
             End Try
 skipOne:
@@ -327,7 +334,7 @@ skipOne:
                     myCol = CType(myGlobalBox.Tag, myBox)
                     Dim myI As Integer
                     ' Test if this will store into db
-                    For myI = 0 To myGlobalBox.Items.Count - 1
+                    For myI = myCount To myCount + 1
                         If InStr(myGlobalBox.Items.Item(myI), "Off Cut: ") > 0 Then
                             ' Up to 10 characters after the first colon are converted to
                             ' Double, e.g. "Off Cut: 850" gives 850.0. Text that is not a
@@ -336,7 +343,7 @@ skipOne:
                         End If
                         If InStr(myGlobalBox.Items.Item(myI), "Add to Stock") > 0 Then ' Now store off cut
                             ' USED is 'FALSE' so RefreshOffCuts lists the new offcut. A failed
-                            ' insert is swallowed and the scan goes on.
+                            ' insert shows a message and the scan goes on.
                             mySQLLine = "INSERT INTO s3WORKOFFCUTS (SYSID,LENGTH,COLOUR,PART,USED) VALUES (?,?,?,?,'FALSE')"
                             myCommand = New OleDb.OleDbCommand
                             Try
@@ -348,6 +355,7 @@ skipOne:
                                 myCommand.Parameters.AddWithValue("?", myCol.myProd)
                                 myCommand.ExecuteScalar()
                             Catch ex As Exception
+                                s3GBCode.cMsgBoxOK("OK", ex.ToString, "Offcut not stored", True, True)
                             End Try
                         End If
                     Next myI
