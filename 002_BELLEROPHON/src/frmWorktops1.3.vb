@@ -93,7 +93,7 @@ Partial Public Class frmWorktops1
 
                     End Try
 
-                    If Color.FromArgb(rs.Fields("cCOLOR").Value).GetBrightness > 0.25 Then
+                    If OffCutControl.BackColor.GetBrightness > 0.25 Then
                         OffCutControl.ForeColor = Color.Black
                     Else
                         OffCutControl.ForeColor = Color.White
@@ -227,7 +227,7 @@ Partial Public Class frmWorktops1
                         For I = 0 To FLCtrl.Items.Count - 1
                             ' "Off Cut:" lines are skipped, and the "Discard" and "Add to Stock"
                             ' lines have no colon, so only piece lines are read.
-                            If InStr(FLCtrl.Items(I), ":") > 0 And InStr(FLCtrl.Items(I), "Off") < 1 Then
+                            If InStr(FLCtrl.Items(I), ":") > 0 And Mid(FLCtrl.Items(I), 1, 3) <> "Off" Then
                                 'This is the code for LIstbox testingied with workoff cut code
                                 ercode &= Trim(Mid(FLCtrl.Items(I), InStr(FLCtrl.Items(I), "SO", CompareMethod.Binary) + 2, InStr(FLCtrl.Items(I), "|", CompareMethod.Binary) - (InStr(FLCtrl.Items(I), "SO", CompareMethod.Binary) + 3))) & ","
 
@@ -288,6 +288,6 @@ Partial Public Class frmWorktops1
         Catch ex As Exception
 
         End Try
-        rs.Close()
+        If (rs.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
 End Class
