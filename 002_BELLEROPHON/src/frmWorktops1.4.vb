@@ -81,7 +81,7 @@ Partial Public Class frmWorktops1
 
 
                 Dim bitcnew As Color
-                bitcnew = Color.FromArgb(theOCuts.Fields("cCOLOR").Value)
+                bitcnew = myProdList.BackColor
                 ' Dark card colours get white text and lighter ones black, so the text stays
                 ' readable.
                 If bitcnew.GetBrightness > 0.25 Then
@@ -210,7 +210,7 @@ allFull:
 
                         For j As Integer = 0 To ctl4.Items.Count - 1
 
-                            If InStr(ctl4.Items(j), ":") > 0 And InStr(ctl4.Items(j), "Off") < 1 Then
+                            If InStr(ctl4.Items(j), ":") > 0 And Mid(ctl4.Items(j), 1, 3) <> "Off" Then
                                 listObj = listObj & Trim(Mid(ctl4.Items(j), InStr(ctl4.Items(j), "SO") + 2, (InStr(ctl4.Items(j), "|") - (InStr(ctl4.Items(j), "SO") + 3)))) & ","
                                 OffVal = OffVal + CDbl(Mid(ctl4.Items(j), 1, InStr(ctl4.Items(j), " :") - 1))
                             End If
@@ -275,7 +275,7 @@ safeAdd:
         Catch ex1 As Exception
 
         End Try
-        theOCuts.Close()
+        If (theOCuts.State And ObjectStateEnum.adStateOpen) <> 0 Then theOCuts.Close()
     End Sub
 
     ''' <summary>
