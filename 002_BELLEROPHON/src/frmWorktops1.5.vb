@@ -29,8 +29,8 @@ Partial Public Class frmWorktops1
             Dim PickedCont As ListBox = Nothing
             Dim PickedValue As Double = 99999
             ' Best fit: of the open lists with this key, take the one that would have the least
-            ' room left. A piece that exactly fills a length leaves 0, which fails the "> 0" test,
-            ' so it opens a new length. For example, 2980 usable, 2000 used and a 980 piece.
+            ' room left. A piece that exactly fills a length leaves 0, which passes the ">= 0" test,
+            ' so it goes on that length. For example, 2980 usable, 2000 used and a 980 piece.
             For Each myCont As ListBox In Me.flpanel1.Controls.Find(flv.SubItems(10).Text & flv.SubItems(5).Text, True)
                 myCopy = 0
                 myWasteLine = 0
@@ -42,7 +42,7 @@ Partial Public Class frmWorktops1
                 myCopy = (countOff) - (myWasteLine + CDbl(flv.SubItems(0).Text))
                 ' 99999 is the "nothing picked yet" start value. A remainder at or above it is
                 ' never chosen.
-                If myCopy > 0 And myCopy < PickedValue Then
+                If myCopy >= 0 And myCopy < PickedValue Then
                     PickedCont = myCont
                     PickedValue = myCopy
                 End If
@@ -63,7 +63,7 @@ Partial Public Class frmWorktops1
                 End Try
                 ' A brightness above 0.25 gets black text and a darker back colour gets white
                 ' text, so the text stays readable.
-                Dim mycolor As Color = Color.FromArgb(CInt(Val(flv.SubItems(3).Text)))
+                Dim mycolor As Color = mylist.BackColor
 
                 If mycolor.GetBrightness > 0.25 Then
                     mylist.ForeColor = Color.Black
@@ -184,10 +184,10 @@ Partial Public Class frmWorktops1
                     Dim cWaste As Double = 0
                     Dim ccSo As String = ""
                     For ft = 0 To myCont.Items.Count - 1
-                        ' Only piece lines qualify. "Off Cut:" has a colon but contains "Off", and
+                        ' Only piece lines qualify. "Off Cut:" has a colon but starts with "Off", and
                         ' the blank, "Discard" and "Add to Stock" lines have no colon.
                         If InStr(CStr(myCont.Items(ft)), ":") > 0 _
-                        And InStr(CStr(myCont.Items(ft)), "Off") < 1 Then
+                        And Mid(CStr(myCont.Items(ft)), 1, 3) <> "Off" Then
                             ccSo = ccSo & Trim(Mid(CStr(myCont.Items(ft)), InStr(CStr(myCont.Items(ft)), "SO") + 2, InStr(CStr(myCont.Items(ft)), "|") - (InStr(CStr(myCont.Items(ft)), "SO") + 3))) & ","
                             cWaste += CDbl(Mid(CStr(myCont.Items(ft)), 1, InStr(CStr(myCont.Items(ft)), " :") - 1))
                         End If
@@ -243,6 +243,7 @@ Partial Public Class frmWorktops1
             Loop
             rst.Close()
         Catch
+            If rst.State = CInt(ObjectStateEnum.adStateOpen) Then rst.Close()
             cMsgBoxOK("OK", "Error Contact support quote 0X9243573346", "Error Populating List", True, True)
         End Try
 
@@ -260,6 +261,10 @@ Partial Public Class frmWorktops1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCompute.Click
         ' Old lists must go first, or Find would match lists from the previous run.
+        ' Only the panels a run made are disposed; the designer's barcodes and label stay.
+        For Each old As Panel In Me.flpanel1.Controls.OfType(Of Panel)().ToList()
+            old.Dispose()
+        Next
         Me.flpanel1.Controls.Clear()
         ComputeStock()
         ComputeNew()
