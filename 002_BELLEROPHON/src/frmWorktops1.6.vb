@@ -98,6 +98,8 @@ Partial Public Class frmWorktops1
             Loop
             myRecordset1.Close()
         Catch Exp As Exception
+            If (myRecordset1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then myRecordset1.Close()
+            s3GBCode.cMsgBoxOK("Ok", "Error Loading Worktops.", "Error", False, False)
 
         End Try
         Me.Cursor = Cursors.Default
@@ -109,9 +111,9 @@ Partial Public Class frmWorktops1
     End Sub
 
     Private Sub tbLength_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbWaste.KeyPress, tbLength.KeyPress, tbKeep.KeyPress
-        ' Only characters with codes 56 to 71 are kept. Every other key is swallowed by blanking
+        ' Only digits and backspace are kept. Every other key is swallowed by blanking
         ' KeyChar.
-        If (Asc(e.KeyChar) > 55) And (Asc(e.KeyChar) < 72) Then
+        If ((Asc(e.KeyChar) > 46) And (Asc(e.KeyChar) < 58)) Or (Asc(e.KeyChar) = 8) Then
             If e.KeyChar = "/" Then
                 e.KeyChar = ""
             End If
@@ -191,6 +193,7 @@ Partial Public Class frmWorktops1
         myDads = myDad
         Dim isError As Boolean = False
         tempPOID = GetNewPOSeed(myDad).ToString
+        If tempPOID = "0" Then Exit Sub
         myPONODate = s3GBCode.GetNewSeed(myDad).ToString
         myQryDate = dtpReqDelDate.Value()
         reqDate = "'" & Format(myQryDate, "MM/dd/yyyy").ToString & "'"
@@ -243,10 +246,10 @@ Partial Public Class frmWorktops1
             myCommand.Connection = myDads.myOleConnection
             myCommand.ExecuteScalar()
         Catch asd As Exception
-            ' isError only suppresses the success message. The line inserts below still run after
-            ' a header failure.
+            ' A header failure ends the save before any line is written.
             isError = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Main Details.", "Error", False, False)
+            Exit Sub
         End Try
 
         Dim taxLibID As Long = s3GBCode.GetID("SYSCURRENCIES", "s3SUPPLIERS", "SYSID=" & lvTopList.Items(0).SubItems(6).Text.ToString, myDad)
@@ -340,9 +343,9 @@ Partial Public Class frmWorktops1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim hasError As Boolean = False
         If (Not hasError) Then
-            ' Formatting both values to a date string drops the time, so today's date passes and
+            ' Comparing only the date parts drops the time, so today's date passes and
             ' only earlier days are rejected.
-            If CDate(Format(dtpReqDelDate.Value, "dd/MM/yyyy")) < CDate(Format(Now, "dd/MM/yyyy")) Then
+            If dtpReqDelDate.Value.Date < Now.Date Then
                 hasError = True
                 s3GBCode.cMsgBoxOK("Ok", "The Requested Delivery Date cannot be in the past.", "Date Error", False, False)
             End If
