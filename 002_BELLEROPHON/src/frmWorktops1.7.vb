@@ -61,13 +61,13 @@ Partial Public Class frmWorktops1
                                 ' length. It applies to every later "Add to Stock" item in the
                                 ' same box. The length resets to 0 for each box, so an "Add to
                                 ' Stock" seen before any "Off Cut:" stores 0. Text that is not a
-                                ' number throws into the outer Catch and ends the loop without a
-                                ' message.
+                                ' number throws into the outer Catch, which shows a message and
+                                ' ends the loop.
                                 OffCutLength = Mid(myList.Items(j), InStr(myList.Items(j), ":") + 1, 10)
                             End If
                             If InStr(myList.Items(j), "Add to Stock") > 0 Then
                                 ' One offcut row is added per "Add to Stock" item, with USED set
-                                ' to 'FALSE'. A failed insert is skipped silently.
+                                ' to 'FALSE'. A failed insert is reported and skipped.
                                 SQLstring = "INSERT INTO s3WORKOFFCUTS (SYSID,LENGTH,COLOUR,PART,USED) VALUES (?,?,?,?,'FALSE')"
                                 Dim ocRray As New OleDbCommand
                                 ocRray.Parameters.AddWithValue("@SYSID", GetNewSeed(myDad))
@@ -79,6 +79,7 @@ Partial Public Class frmWorktops1
                                     ocRray.CommandText = SQLstring
                                     ocRray.ExecuteScalar()
                                 Catch ex As Exception
+                                    cMsgBoxOK("OK", "Error on offcut line", "Error Saving Offcuts", True, True)
                                 End Try
 
                             End If
@@ -89,6 +90,7 @@ Partial Public Class frmWorktops1
                 Loop
                 RS.Close()
             Catch ex As Exception
+                cMsgBoxOK("OK", "Error checking offcuts into stock", "Error Saving Offcuts", True, True)
             End Try
         End If
     End Sub
@@ -109,6 +111,8 @@ Partial Public Class frmWorktops1
         ' Graphics until then.
         FormGraphics.ReleaseHdc(dc2)
         memoryGraphics.ReleaseHdc(dc1)
+        memoryGraphics.Dispose()
+        FormGraphics.Dispose()
         Return PanelBitmap
     End Function
 
@@ -171,10 +175,13 @@ Partial Public Class frmWorktops1
                 ' One batch number covers every line saved in this click, in both passes. It is
                 ' "WB" plus GetNewCode from its third character, trimmed.
                 Dim batNum As String = "WB" & Trim(Mid(GetNewCode(myDad), 3, 20))
+                Dim doneBoxes As New System.Collections.Generic.List(Of String)
                 Do While RS.EOF <> True
                     Dim x As Integer = 0
                     ' List boxes are found by name: sz followed by the supplier code.
-                    Dim fCon() As Control = flpanel1.Controls.Find(RS.Fields("sZ").Value.ToString & RS.Fields("sSUPPCODE").Value.ToString, True)
+                    Dim boxName As String = RS.Fields("sZ").Value.ToString & RS.Fields("sSUPPCODE").Value.ToString
+                    Dim fCon() As Control = flpanel1.Controls.Find(boxName, True)
+                    If doneBoxes.Contains(boxName) Then fCon = New Control() {} Else doneBoxes.Add(boxName)
 
                     Dim i As Integer = 0
                     Do While i < fCon.Length
@@ -255,7 +262,9 @@ Partial Public Class frmWorktops1
                     tcd = StripCodeAfterSpace(tcd)
                     ' Offcut lists are named "O" + sz + supplier code, with the code passed
                     ' through StripCodeAfterSpace.
-                    Dim fCon() As Control = flpanel1.Controls.Find("O" & RS.Fields("sZ").Value.ToString & tcd, True)
+                    Dim boxName As String = "O" & RS.Fields("sZ").Value.ToString & tcd
+                    Dim fCon() As Control = flpanel1.Controls.Find(boxName, True)
+                    If doneBoxes.Contains(boxName) Then fCon = New Control() {} Else doneBoxes.Add(boxName)
                     Dim i As Integer = 0
                     Do While i < fCon.Length
                         Dim myList As ListBox = fCon(i)
@@ -290,10 +299,12 @@ Partial Public Class frmWorktops1
                                 ocRray.Parameters.AddWithValue("@wDATETO", Format(dtTo.Value, "MM/dd/yyyy"))
                                 ocRray.Parameters.AddWithValue("@wORDDET", myORDDET)
                                 ocRray.Parameters.AddWithValue("@wOFF", myAddDet)
+                                Dim lineSaved As Boolean = False
                                 Try
                                     ocRray.Connection = myDad.myOleConnection
                                     ocRray.CommandText = SQLstring
                                     ocRray.ExecuteScalar()
+                                    lineSaved = True
                                     SQLstring = "UPDATE s3ORDERDETAIL SET sWTOPORD='True' WHERE SYSID=?"
                                     ocRray.Connection = myDad.myOleConnection
                                     ocRray.CommandText = SQLstring
@@ -303,11 +314,12 @@ Partial Public Class frmWorktops1
                                 Catch ex As Exception
                                     cMsgBoxOK("OK", "Error on batch line", "Error Saving Batch", True, True)
                                 End Try
-                                ' The offcut is marked used after every saved line, even if the
-                                ' batch insert above failed. The command still has the connection
+                                ' The offcut is marked used only when the batch insert above
+                                ' succeeded. The command still has the connection
                                 ' set in the previous Try.
                                 SQLstring = "UPDATE s3WORKOFFCUTS SET USED='TRUE' WHERE SYSID=?"
                                 Try
+                                    If Not lineSaved Then Exit Try
                                     ocRray.CommandText = SQLstring
                                     ocRray.Parameters.Clear()
                                     ocRray.Parameters.AddWithValue("@SYSID", myAddDet)
@@ -331,6 +343,8 @@ Partial Public Class frmWorktops1
                 cMsgBoxOK("OK", "Success, Batch No: " & batNum, "Saved Batch", False, True)
             Catch ex As Exception
                 cMsgBoxOK("OK", "Error Contact support quote 0XBBTC3568346", "Error Saving Batch", True, True)
+            Finally
+                If RS.State <> ObjectStateEnum.adStateClosed Then RS.Close()
             End Try
         End If
     End Sub
