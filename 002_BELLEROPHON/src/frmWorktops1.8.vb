@@ -172,6 +172,12 @@ Partial Public Class frmWorktops1
         End If
         e.DrawString(myItemDesc, font4, Brushes.Black, 2, 45)
         e.DrawString(myItemCarc, font4, Brushes.Black, 2, 49)
+        font1.Dispose()
+        font2.Dispose()
+        font3.Dispose()
+        font4.Dispose()
+        BarcodeImage2.Dispose()
+        BarcodeImage3.Dispose()
 
 
     End Sub
@@ -216,15 +222,15 @@ Partial Public Class frmWorktops1
                     "s3STOCKDESCRIPTION.sOURCODE,  " & _
                     "s3STOCKDESCRIPTION.sSHORTDESC, s3ORDERINFO.sCUSTREF,  " & _
                     "s3ORDERINFO.sACTDATE, s3CUSTOMER.NAME,s3ORDERS.SYSID as ORDERNO, " & _
-                    "(CASE s3CUSTOMERADDRESSES.ADDRESS1  WHEN " & _
+                    "(CASE WHEN s3CUSTOMERADDRESSES.ADDRESS1 IS " & _
                     "NULL THEN '' ELSE s3CUSTOMERADDRESSES.ADDRESS1+ ',' END " & _
-                    " +  CASE s3CUSTOMERADDRESSES.ADDRESS2  WHEN NULL THEN '' " & _
+                    " +  CASE WHEN s3CUSTOMERADDRESSES.ADDRESS2 IS NULL THEN '' " & _
                     "ELSE s3CUSTOMERADDRESSES.ADDRESS2+',' END  + " & _
-                    "CASE s3CUSTOMERADDRESSES.ADDRESS3  WHEN NULL THEN " & _
+                    "CASE WHEN s3CUSTOMERADDRESSES.ADDRESS3 IS NULL THEN " & _
                     "'' ELSE s3CUSTOMERADDRESSES.ADDRESS3+ ',' END  + " & _
-                    "CASE s3CUSTOMERADDRESSES.ADDRESS4  WHEN NULL THEN " & _
+                    "CASE WHEN s3CUSTOMERADDRESSES.ADDRESS4 IS NULL THEN " & _
                     "'' ELSE s3CUSTOMERADDRESSES.ADDRESS4+ ',' END  + " & _
-                    "CASE s3CUSTOMERADDRESSES.POSTCODE  WHEN NULL THEN " & _
+                    "CASE WHEN s3CUSTOMERADDRESSES.POSTCODE IS NULL THEN " & _
                     "'' ELSE s3CUSTOMERADDRESSES.POSTCODE END  ) as ADDRESS " & _
                     "FROM  s3ORDERDETAIL INNER JOIN s3STOCKDESCRIPTION  ON " & _
                     "s3STOCKDESCRIPTION.sSTOCKID = s3ORDERDETAIL.sITEM INNER JOIN " & _
@@ -265,6 +271,7 @@ Partial Public Class frmWorktops1
                     AddHandler printDocument1.PrintPage, AddressOf Me.PrintDocumentOnPrintPageFromDLL_Label
                     printDocument1.Print()
                 Catch EX As Exception
+                    If myRecordset1.State > 0 Then myRecordset1.Close()
                     cMsgBoxOK("OK", "Error contact I.T. erX5456", "Error on print", True, True)
                 End Try
             End If
@@ -321,7 +328,7 @@ Partial Public Class frmWorktops1
                     ' The length inserted is that of the latest "Off Cut: " entry seen before each
                     ' "Add to Stock" entry. For example, "Off Cut: 850" gives 850. A non-numeric
                     ' length throws when it is converted to Double.
-                    For mycoll = 0 To myGlobalBox.Items.Count - 1
+                    For mycoll = i To i + 1
 
                         If InStr(myGlobalBox.Items(mycoll), "Off Cut: ") > 0 Then
                             nlen = Mid(myGlobalBox.Items(mycoll), InStr(myGlobalBox.Items(mycoll), ":") + 1, 10)
@@ -331,8 +338,7 @@ Partial Public Class frmWorktops1
                             Dim tstr As String = "INSERT INTO s3WORKOFFCUTS (SYSID,LENGTH,COLOUR,PART,USED) VALUES (?,?,?,?,'FALSE')"
                             ' Update the Database
                             Dim myDBCmd As New OleDbCommand
-                            ' Insert failures are swallowed, so no message shows when a row is not
-                            ' added.
+                            ' Insert failures are shown in a message when a row is not added.
                             Try
                                 myDBCmd.Connection = myDad.myOleConnection
                                 myDBCmd.CommandText = tstr
@@ -344,7 +350,7 @@ Partial Public Class frmWorktops1
                                 myDBCmd.Parameters.AddWithValue("@PART", thisBox.myProd.ToString)
                                 myDBCmd.ExecuteScalar()
                             Catch ex As Exception
-
+                                cMsgBoxOK("OK", ex.ToString, "Add to Stock Fail!", True, True)
                             End Try
 
                         End If
@@ -425,6 +431,7 @@ Partial Public Class frmWorktops1
                 myDBCmd.Parameters.AddWithValue("@SYSID", lvOffCuts.SelectedItems(0).SubItems(3).Text)
                 Try
                     myDBCmd.ExecuteScalar()
+                    RefreshOffCuts()
                 Catch ex As Exception
                     cMsgBoxOK("OK", ex.ToString, "Remove Fail!", True, True)
                 End Try
