@@ -31,8 +31,10 @@ Partial Public Class frmWorktops1
                     ' delete it
                     Try
                         ' The offcut SYSID is read from the LL label, characters 11 to 30, with
-                        ' spaces trimmed. It is not read from the list item.
+                        ' spaces trimmed and cut at the colour name that follows it. It is not
+                        ' read from the list item.
                         myItemSYSID = Trim(Microsoft.VisualBasic.Mid$(myGlobalBox.Parent.Controls.Find("LL", True)(0).Text, 11, 20))
+                        myItemSYSID = Mid(myItemSYSID, 1, InStr(myItemSYSID & " ", " ") - 1)
                         cCommand = New OleDbCommand
                         cSQL = "DELETE FROM s3WORKOFFCUTS WHERE SYSID=?"
                         cCommand.Connection = myDad.myOleConnection
@@ -40,17 +42,20 @@ Partial Public Class frmWorktops1
                         cCommand.Parameters.AddWithValue("@SYSID", myItemSYSID)
                         cCommand.ExecuteScalar()
                     Catch ex As Exception
-
+                        s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on delete", True, True)
+                        Exit Sub
                     End Try
 
                 End If
             Next
         End If
-        ' Every item gets three updates, each in its own Try. A failed update does not stop the
-        ' other two or the later items, and no message is shown.
+        ' Every item gets three updates, each in its own Try. A failed update shows a message and
+        ' stops the rest, leaving the batch panel open.
         For i = 0 To myGlobalBox.Items.Count - 1
             ' mark top as done
             tmp = myGlobalBox.Items(i)
+            ' Only piece lines carry an order detail ID after a "|".
+            If InStr(tmp, "|") = 0 Then Continue For
             ' updates Worktop table
             Try
                 cCommand = New OleDbCommand
@@ -59,11 +64,12 @@ Partial Public Class frmWorktops1
                 cCommand.CommandText = cSQL
                 ' The order detail ID is the text after the first "|", up to 20 characters,
                 ' trimmed. For "Top A|  1234", InStr gives 6, Mid starts at 7, and the result is
-                ' "1234". With no "|", InStr gives 0, so the first 20 characters are used.
+                ' "1234".
                 cCommand.Parameters.AddWithValue("@wORDDET", Trim(Mid(tmp, InStr(tmp, "|") + 1, 20)))
                 cCommand.ExecuteScalar()
             Catch ex As Exception
-
+                s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                Exit Sub
             End Try
             ' updates order table
             Try
@@ -74,7 +80,8 @@ Partial Public Class frmWorktops1
                 cCommand.Parameters.AddWithValue("@SYSID", Trim(Mid(tmp, InStr(tmp, "|") + 1, 20)))
                 cCommand.ExecuteScalar()
             Catch ex As Exception
-
+                s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                Exit Sub
             End Try
             ' updates order table to packed status
             Try
@@ -85,7 +92,8 @@ Partial Public Class frmWorktops1
                 cCommand.Parameters.AddWithValue("@SYSID", Trim(Mid(tmp, InStr(tmp, "|") + 1, 20)))
                 cCommand.ExecuteScalar()
             Catch ex As Exception
-
+                s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                Exit Sub
             End Try
         Next
 
@@ -153,7 +161,7 @@ Partial Public Class frmWorktops1
             Retval = ShowLookUp("SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION INNER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE=s3STOCKTYPES.SYSID WHERE s3STOCKTYPES.sTYPECODE='14' ORDER BY sOURCODE ASC", "Code,Description,StockID", tbWorktop)
             If Retval <> 0 Then tbSYSCODE.Text = Retval.ToString
         Else
-            Retval = ShowLookUp("SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION INNER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE=s3STOCKTYPES.SYSID WHERE s3STOCKTYPES.sTYPECODE='14' AND sOURCODE LIKE '%" & s3GBCode.CheckString(tbWorktop.Text) & "%' OR sSHORTDESC LIKE '%" & s3GBCode.CheckString(tbWorktop.Text) & "%' ORDER BY sOURCODE ASC", "Code,Description,StockID", tbWorktop)
+            Retval = ShowLookUp("SELECT sOURCODE,sSHORTDESC,sSTOCKID FROM s3STOCKDESCRIPTION INNER JOIN s3STOCKTYPES ON s3STOCKDESCRIPTION.sSTOCKTYPE=s3STOCKTYPES.SYSID WHERE s3STOCKTYPES.sTYPECODE='14' AND (sOURCODE LIKE '%" & s3GBCode.CheckString(tbWorktop.Text) & "%' OR sSHORTDESC LIKE '%" & s3GBCode.CheckString(tbWorktop.Text) & "%') ORDER BY sOURCODE ASC", "Code,Description,StockID", tbWorktop)
             If Retval <> 0 Then tbSYSCODE.Text = Retval.ToString
         End If
 
@@ -348,11 +356,12 @@ Partial Public Class frmWorktops1
         ' A keyset cursor is needed so that RecordCount gives the real row count. A forward-only
         ' cursor reports -1, and no rows would be listed.
         myRS.Open(myCmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+        Try
         lvBatchStat.Items.Clear()
         If (myRS.RecordCount > 0) Then
             myRS.MoveFirst()
             While Not (myRS.EOF)
-                Dim myValue As String = myRS.Fields("sOURCODE").Value
+                Dim myValue As String = myRS.Fields("sOURCODE").Value.ToString
                 Dim myItem As ListViewItem = New ListViewItem(myValue)
                 myItem.SubItems.Add(myRS.Fields("wLen").Value.ToString)
                 myItem.SubItems.Add(myRS.Fields("wBATCH").Value)
@@ -366,8 +375,10 @@ Partial Public Class frmWorktops1
             ' The message shows "SO" followed directly by the typed number.
             s3GBCode.cMsgBoxOK("Ok", "SO" & txtSOBatch.Text & " was not Found in any Batch's.", "Not Found", False, False)
         End If
-        ' The recordset is closed only when nothing above throws.
-        myRS.Close()
+        Finally
+            ' The recordset is closed even when something above throws.
+            myRS.Close()
+        End Try
 
     End Sub
 
@@ -384,7 +395,8 @@ Partial Public Class frmWorktops1
                 LoadMyBatch()
                 TabControl1.SelectedTab = tpPlan
             Catch ex As Exception
-
+                tbBatchNo.Text = ""
+                s3GBCode.cMsgBoxOK("OK", ex.ToString, "Error on load", True, True)
             End Try
 
         End If
