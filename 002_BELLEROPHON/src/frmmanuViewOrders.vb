@@ -90,6 +90,8 @@ Partial Class frmmanuViewOrders
             myData.Close()
         Catch ex As Exception
 
+        Finally
+            If myData.State <> ADODB.ObjectStateEnum.adStateClosed Then myData.Close()
         End Try
 
         If myList.Name = "lvOrders" Then
@@ -101,13 +103,12 @@ Partial Class frmmanuViewOrders
     End Sub
 
     ''' <summary>
-    ''' This always loads both lists unfiltered, whatever chkBoxFilter shows. The timer and the
+    ''' This loads both lists using the filter that chkBoxFilter shows. The timer and the
     ''' Refresh button both use it.
     ''' </summary>
     Private Sub RefreshOrders()
 
-        refreshList(lvOrders, "NORMAL")
-        refreshList(lvService, "SERVICE")
+        chkBoxFilter_CheckedChanged(chkBoxFilter, EventArgs.Empty)
 
     End Sub
 
