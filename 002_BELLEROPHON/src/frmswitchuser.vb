@@ -67,6 +67,12 @@ Public Class frmswitchuser : Inherits System.Windows.Forms.Form
                     ad.Open(mySQL2, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If ad.RecordCount > 0 Then
                         If ad.Fields("USERENABLED").Value = "True" Then
+                            Dim oldLblUser As String = myDad.lbluser.Text
+                            Dim oldWelcome As String = myDad.xtpWelcome.Text
+                            Dim oldSecClear As Object = myDad.SecClear
+                            Dim oldUserDept As Object = myDad.UserDept
+                            Dim oldUserId As Object = myDad.UserId
+                            Dim oldUserDeptID As Object = myDad.UserDeptID
                             myDad.lbluser.Text = ad.Fields("FORENAME").Value & " " & ad.Fields("SURNAME").Value
                             myDad.xtpWelcome.Text = "Welcome " & myDad.lbluser.Text
                             myDad.SecClear = ad.Fields("ACCESSLEVEL").Value
@@ -108,6 +114,15 @@ Public Class frmswitchuser : Inherits System.Windows.Forms.Form
                                 myDad.mTimer.Enabled = True
                                 LogLogout(myDad, myOldUserID)
                             Else
+                                myDad.lbluser.Text = oldLblUser
+                                myDad.xtpWelcome.Text = oldWelcome
+                                myDad.SecClear = oldSecClear
+                                myDad.UserDept = oldUserDept
+                                myDad.UserId = oldUserId
+                                myDad.UserName = myOldUserName
+                                myDad.UserPass = myOldUserPass
+                                myDad.UserDeptID = oldUserDeptID
+                                GetUserPic(myDad)
                                 If cMsgBox("Ok", "More Info", "System records show the user name you just entered as being logged in elsewhere. If this is incorrect then ask your System Administrator to reset it.", "Multiple Login", False, False) = 2 Then
                                     cMsgBoxOK("Ok", "IP Address: " & cnstUserLogInIP & vbNewLine & "PC Name: " & cnstUserLoginPCName, "User Logged in on", False, False)
                                 End If
@@ -122,6 +137,8 @@ Public Class frmswitchuser : Inherits System.Windows.Forms.Form
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                     cMsgBoxOK("Ok", "Error in Login" & vbNewLine & "Please contact support, quote error L003", "Login Module", False, False)
+                Finally
+                    If ad.State = ADODB.ObjectStateEnum.adStateOpen Then ad.Close()
                 End Try
 
 
