@@ -77,8 +77,9 @@ Partial Public Class frmStockRecordsBAK
         VQry = VQry + "SYSID, sSTOCKID, sOURCODE, sSTOCKTYPE, sSHORTDESC, sDESCRIPTION FROM s3STOCKDESCRIPTION where sStockID=" & RecNo.ToString
         RS3.Open(VQry, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
-        ' With no description row, the text labels and check boxes keep whatever the previous
-        ' record put there.
+        ' With no description row, the text labels are cleared; the check boxes keep whatever
+        ' the previous record put there.
+        lProductCode.Text = "" : lLongDesc.Text = "" : lShortDesc.Text = ""
         If RS3.RecordCount > 0 Then
             RS3.MoveFirst()
             lProductCode.Text = FixNull(RS3.Fields("sOURCODE").Value)
