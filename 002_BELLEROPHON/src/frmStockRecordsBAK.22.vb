@@ -130,26 +130,28 @@ Partial Public Class frmStockRecordsBAK
 
                         myRouteCommand.CommandText = sSQL
                         myRouteCommand.Connection = myDad.myOleConnection
-                        Dim lRouteStage As Long
+                        Dim lRouteStage As Long = 0
 
                         Try
-                            ' When no stage matches, lRouteStage is left unchanged (0 for the
-                            ' first such part), and the routing row is still inserted.
+                            ' When no stage matches, lRouteStage stays 0 and no routing row is
+                            ' inserted.
                             lRouteStage = myRouteCommand.ExecuteScalar()
                         Catch myError As Exception
                             cMsgBoxOK("OK", "There was an error retrieving the routing information", "Error", False, False)
                         End Try
 
 
-                        sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" _
-                        & sSYSID.ToString & "," & lRouteStage.ToString _
-                        & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString & ")"
-                        myRouteCommand.CommandText = sSQL
-                        Try
-                            myRouteCommand.ExecuteNonQuery()
-                        Catch myError As Exception
-                            cMsgBoxOK("OK", "There was an error inserting the routing information", "Error", False, False)
-                        End Try
+                        If lRouteStage <> 0 Then
+                            sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" _
+                            & sSYSID.ToString & "," & lRouteStage.ToString _
+                            & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString & ")"
+                            myRouteCommand.CommandText = sSQL
+                            Try
+                                myRouteCommand.ExecuteNonQuery()
+                            Catch myError As Exception
+                                cMsgBoxOK("OK", "There was an error inserting the routing information", "Error", False, False)
+                            End Try
+                        End If
                     End If
                 End If
                 ' The part goes under the product. The second call also enters the part with
@@ -192,14 +194,14 @@ Partial Public Class frmStockRecordsBAK
         Dim MyFilePath As String
         MyFilePath = GetDATA("sDIRECTORY", "SELECT * FROM s3PROGRAMLINKS WHERE sPROGRAMNAME='DRAWIMG'")
         MyFilePath = MyFilePath + imagePath + GetDATA("sDATAFILE", "SELECT * FROM s3PROGRAMLINKS WHERE sPROGRAMNAME='DRAWIMG'")
+        Dim Rs As New ADODB.Recordset
+        Dim istmBinary As New ADODB.Stream
         Try
             Dim conn As ADODB.Connection
             conn = myDad.myConnection
-            Dim Rs As New ADODB.Recordset
             Dim strSQL As String = "SELECT * FROM s3STOCKSTRUCTURE WHERE sSTOCKID=" & sStockID
             Rs.Open(strSQL, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             'Get the image in binary format streamed in a binary stream.
-            Dim istmBinary As New ADODB.Stream
             With istmBinary
                 .Type = ADODB.StreamTypeEnum.adTypeBinary
                 .Open()
@@ -219,9 +221,14 @@ Partial Public Class frmStockRecordsBAK
             Rs.Close()
 
             'Free the binary stream variable
+            istmBinary.Close()
             istmBinary = Nothing
         Catch ex2 As Exception
-
+            If istmBinary.State = ADODB.ObjectStateEnum.adStateOpen Then istmBinary.Close()
+            If Rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If Rs.EditMode <> ADODB.EditModeEnum.adEditNone Then Rs.CancelUpdate()
+                Rs.Close()
+            End If
         End Try
 
     End Sub
@@ -355,12 +362,12 @@ Partial Public Class frmStockRecordsBAK
             'create a new recordset
             MyRecSet.Open(strSql, dbCN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             Try
-                ' MoveFirst raises an error when PARTS has no rows for this product, and the catch
-                ' then reports "Product does not exist!" even though the product's own records
-                ' were already written above. Any error not caught inside ImportBom also lands
-                ' here and stops the remaining parts.
-                MyRecSet.MoveFirst()
-                ImportBom(MyRecSet, sSYSID, bPublish)
+                ' When PARTS has no rows for this product, no parts are imported. Any error not
+                ' caught inside ImportBom lands here and stops the remaining parts.
+                If Not MyRecSet.EOF Then
+                    MyRecSet.MoveFirst()
+                    ImportBom(MyRecSet, sSYSID, bPublish)
+                End If
             Catch myError As Exception
                 cMsgBoxOK("Ok", "Product does not exist!", "Error in import", False, False)
             End Try
