@@ -66,7 +66,7 @@ Partial Public Class frmStockRecordsNew
                     ' "+" raises and "-" lowers; myField is used as the column name as given. Each
                     ' row is updated on its own, so rows already changed stay changed if a later
                     ' one fails.
-                    SQL = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & priceChange.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE  SYSID=" & rsRanges.Fields("SYSID").Value.ToString
+                    SQL = "UPDATE s3STOCKRANGECOSTING SET " & myField & "=" & myField & addSub & "(" & priceChange.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") WHERE  SYSID=" & rsRanges.Fields("SYSID").Value.ToString
                     myUPCommand.Connection = myDad.myOleConnection
                     myUPCommand.CommandText = SQL
                     Try
@@ -140,6 +140,7 @@ Partial Public Class frmStockRecordsNew
 
             rs.Close()
         Catch err As Exception
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
             cMsgBoxOK("Ok", "Error in colour copy", "Error", True, False)
         End Try
     End Sub
@@ -190,22 +191,25 @@ Partial Public Class frmStockRecordsNew
                     cmComm2.ExecuteScalar()
                     rs.MoveNext()
                 End While
+                rs.Close()
                 Return True
             Catch err As Exception
+                If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
                 cMsgBoxOK("Ok", "Error in route copy", "Error", True, False)
                 ' This leaves through the default return, so an error yields False, the same as a
                 ' refusal.
                 Exit Function
             End Try
         End If
+        rs.Close()
+        Return True
     End Function
-    Public Function hasRouting(ByVal routeID As Integer) As Boolean
+    Public Function hasRouting(ByVal routeID As Integer, ByVal stockID As Integer) As Boolean
         ' IF THE PRODUCT HAS ROUTE WORK, THEN RETURN TRUE
         Dim MyComm As OleDbCommand
         MyComm = New OleDbCommand
         MyComm.Connection = myDad.myOleConnection
-        ' This checks the form's current recordID, not the item being copied to.
-        MyComm.CommandText = "SELECT COUNT(SYSID) FROM S3STOCKROUTING WHERE SSTOCKID = " & recordID & " AND SSTAGE = " & routeID
+        MyComm.CommandText = "SELECT COUNT(SYSID) FROM S3STOCKROUTING WHERE SSTOCKID = " & stockID & " AND SSTAGE = " & routeID
 
         If FixNullInt(MyComm.ExecuteScalar) > 0 Then
             Return True
@@ -280,7 +284,7 @@ Partial Public Class frmStockRecordsNew
                             ' copy the structure from the route setup to the routing tab, if not already there
                             copyRS.MoveFirst()
                             While Not copyRS.EOF
-                                If hasRouting(copyRS.Fields("SYSROUTEID").Value) = False Then
+                                If hasRouting(copyRS.Fields("SYSROUTEID").Value, stockID) = False Then
                                     sSQL = sSQL & "; INSERT INTO S3STOCKROUTING(SYSID, SSTOCKID, SSTAGE, STIME) VALUES (" & GetNewSeed(myDad) & "," & stockID & "," & copyRS.Fields("SYSROUTEID").Value & ",'" & Format(Now, "MM/dd/yyyy HH:mm") & "')"
                                 End If
                                 copyRS.MoveNext()
@@ -288,14 +292,16 @@ Partial Public Class frmStockRecordsNew
                         End If
                         copyRS.Close()
                         If sSQL <> "" Then
-                            ' Errors while adding routing rows are ignored, so the work rows stay
+                            ' Errors while adding routing rows are reported, and the work rows stay
                             ' inserted even if the routing tab is not updated.
                             Try
                                 MyComm.CommandText = sSQL
                                 MyComm.ExecuteScalar()
                                 upDateTab("routing", stockID, True)
                             Catch exx As Exception
-
+                                cMsgBoxOK("OK", "Error adding routing for the copied work.", "Error", True, True)
+                                Me.frmStructure.updatePage(Me.recordID, False)
+                                Return True
                             End Try
                         End If
                     End If
@@ -380,7 +386,8 @@ Partial Public Class frmStockRecordsNew
             brBOMResults.Width = 500
 
         Catch myerror As Exception
-
+            rbGroupBOMSearchRes.Visible = False
+            cMsgBoxOK("OK", "Error searching the bill of materials.", "Error", True, True)
         End Try
     End Sub
 End Class
