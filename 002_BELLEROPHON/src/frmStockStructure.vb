@@ -278,6 +278,8 @@ Public Class frmStockStructure
 
 
         End While
+        myReader.Close()
+        g.Dispose()
 
     End Sub
 
@@ -292,6 +294,7 @@ Public Class frmStockStructure
         myNewPage.currStockID = currStockID
         myNewPage.frmStock = frmStock
         frmStock.tbStructure.Controls.Clear()
+        If Me.IsHandleCreated Then Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         ' TopLevel must be False before the form can be added to the tab's controls.
         myNewPage.TopLevel = False
         myNewPage.Visible = True
@@ -358,6 +361,7 @@ Public Class frmStockStructure
         Dim ucStockStruct As New ucStockStruct
         ucStockStruct.myStockStruc = Me
         ucStockStruct.myDAD = myDad
+        If ucStockStructCont IsNot Nothing Then ucStockStructCont.Dispose()
         spCMain.Panel2.Controls.Clear()
         ucStockStruct.Dock = DockStyle.Fill
         ucStockStruct.Visible = True
@@ -432,11 +436,11 @@ Public Class frmStockStructure
                 Select Case dimension
                     Case "X"
                         commandText = ("UPDATE AGSTOCKSTRUCTURE SET ENDX = " & Val(txtX.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTX = 0 AND ENDX = " & oldVal & " AND SIDENUMBER IN (2,4,5,6)" & _
-                                       " UPDATE AGSTOCKSTRUCTURE SET ENDZ = " & Val(txtY.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTY = 0 AND ENDY = " & oldVal & " AND SIDENUMBER IN(1,3);")
+                                       " UPDATE AGSTOCKSTRUCTURE SET ENDZ = " & Val(txtX.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTZ = 0 AND ENDZ = " & oldVal & " AND SIDENUMBER IN(1,3);")
 
                     Case "Y"
                         commandText = ("UPDATE AGSTOCKSTRUCTURE SET ENDY = " & Val(txtY.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTY = 0 AND ENDY = " & oldVal & " AND SIDENUMBER IN(1,2,3,4);" & _
-                                       " UPDATE AGSTOCKSTRUCTURE SET ENDZ = " & Val(txtY.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTY = 0 AND ENDY = " & oldVal & " AND SIDENUMBER IN(5,6);")
+                                       " UPDATE AGSTOCKSTRUCTURE SET ENDZ = " & Val(txtY.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTZ = 0 AND ENDZ = " & oldVal & " AND SIDENUMBER IN(5,6);")
 
                     Case "Z"
                         commandText = ("UPDATE AGSTOCKSTRUCTURE SET ENDZ = " & Val(txtZ.Text) & " WHERE SSTOCKID = " & currStockID & " AND STARTZ = 0 AND STARTZ = " & oldVal & " AND SIDENUMBER IN(2,4);" & _
@@ -480,8 +484,8 @@ Public Class frmStockStructure
     End Function
 
     ''' <summary>
-    ''' Enter in a size or weight box validates it at once. A negative value is replaced by the
-    ''' stored value.
+    ''' Enter in a size or weight box validates it at once. A negative or non-numeric value is replaced
+    ''' by the stored value.
     ''' </summary>
     Private Sub txtBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtX.KeyDown, txtY.KeyDown, txtZ.KeyDown, txtWeight.KeyDown
 
@@ -491,11 +495,11 @@ Public Class frmStockStructure
 
                 Dim textBoxName As Object = sender.name
                 If textBoxName = "txtX" Then
-                    If txtX.Text < 0 Then txtX.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SX", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
+                    If Not s3GBCode.IsNumber(txtX.Text) OrElse txtX.Text < 0 Then txtX.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SX", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
                 ElseIf textBoxName = "txtY" Then
-                    If txtY.Text < 0 Then txtY.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SY", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
+                    If Not s3GBCode.IsNumber(txtY.Text) OrElse txtY.Text < 0 Then txtY.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SY", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
                 ElseIf textBoxName = "txtZ" Then
-                    If txtZ.Text < 0 Then txtZ.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SZ", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
+                    If Not s3GBCode.IsNumber(txtZ.Text) OrElse txtZ.Text < 0 Then txtZ.Text = s3GBCode.FixNullInt(s3GBCode.GetID("SZ", "S3STOCKSTRUCTURE", "SSTOCKID = " & currStockID, myDad))
                 ElseIf textBoxName = "txtWeight" Then
                     ' Only a non-negative number flags the record as changed. Anything else is
                     ' replaced by the stored weight.
@@ -590,7 +594,7 @@ Public Class frmStockStructure
                 Case "txtY"
                     Dim yVal As Double = CDbl(txtY.Text)
                     strCommand = "SELECT COUNT(SYSSTOCKSTRUCTURE) FROM AGSTOCKSTRUCTURE WHERE SSTOCKID = " & frmStock.recordID & " AND "
-                    strCommand = strCommand & "(SIDENUMBER = 2 OR SIDENUMBER = 4 OR SIDENUMBER = 5 OR SIDENUMBER = 6) AND (STARTY > ? OR ENDY > ?)"
+                    strCommand = strCommand & "(SIDENUMBER = 1 OR SIDENUMBER = 2 OR SIDENUMBER = 3 OR SIDENUMBER = 4) AND (STARTY > ? OR ENDY > ?)"
                     command.Parameters.AddWithValue("?", yVal)
                     command.Parameters.AddWithValue("?", yVal)
 
@@ -764,13 +768,13 @@ Public Class frmStockStructure
 
     ''' <summary>
     ''' The file path is the DRAWIMG directory, then imagePath, then the DRAWIMG data file, joined
-    ''' with no separator added. The first matching row gets the file bytes. Errors are swallowed.
+    ''' with no separator added. The first matching row gets the file bytes. Errors are reported.
     ''' </summary>
     Public Sub ImportImage(ByVal sStockID As String, ByVal imagePath As String)
 
         Dim filename As String
-        Dim stream As ADODB.Stream
-        Dim rs As ADODB.Recordset
+        Dim stream As ADODB.Stream = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Dim str As String
 
         filename = frmStock.GetDATA("sDIRECTORY", "SELECT * FROM s3PROGRAMLINKS WHERE sPROGRAMNAME='DRAWIMG'")
@@ -792,8 +796,12 @@ Public Class frmStockStructure
             rs.Fields("sIMAGE").Value = stream.Read(-1)
             rs.Update()
             rs.Close()
+            stream.Close()
             stream = Nothing
         Catch ex As Exception
+            If stream IsNot Nothing AndAlso stream.State <> ADODB.ObjectStateEnum.adStateClosed Then stream.Close()
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            s3GBCode.cMsgBoxOK("Ok", "There was an Error Importing the Image.", "Error", True, True)
         End Try
 
     End Sub
@@ -844,7 +852,7 @@ Public Class frmStockStructure
 
     Public Function FixNum(ByVal myNum As Double) As String
         Try
-            Return myNum.ToString
+            Return myNum.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "0.0"
         End Try
@@ -1186,6 +1194,7 @@ Public Class frmStockStructure
                 bPainted = True
             End If
         End If
+        g2.Dispose()
 
     End Sub
 End Class
