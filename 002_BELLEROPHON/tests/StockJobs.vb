@@ -463,6 +463,15 @@ Public Class StockJobs
         Assert.Equal({"HINGE9 GOODS IN 2 Standard 4 6", "HINGE9 GOODS IN 4 Standard 0 4",
                       "PLINTH1 BOOK IN 8 Plain 0 8", "PLINTH1 STOCK TAKE -1 Plain 8 7",
                       "SHELF1 BOOK IN 5 Classic 0 5", "SHELF1 BOOK OUT -2 Classic 5 3"}, rows)
+        ' Two move types and one stock type ticked: that type's moves of those two kinds.
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chFilterBy.Items
+            item.CheckState = If({"BOOK IN", "BOOK OUT"}.Contains(CStr(item.Value)), CheckState.Checked, CheckState.Unchecked)
+        Next
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chkStockTypes.Items
+            item.CheckState = If(CStr(item.Value) = "Type of SHELF1", CheckState.Checked, CheckState.Unchecked)
+        Next
+        Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
+        Assert.Equal({"SHELF1 BOOK IN", "SHELF1 BOOK OUT"}, Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "PRODUCT CODE")) & " " & CStr(v.GetRowCellValue(i, "MoveType"))).OrderBy(Function(x) x, StringComparer.Ordinal))
     End Sub
 
     ' A stock take counts what a location holds: listed, published, loaded back, the count of 7
