@@ -203,6 +203,7 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() f.btnCalender.PerformClick())
         Dim c = Session.Find(Of frmViewAlerts)(f.tcCustomers.SelectedTab)
         Assert.Equal("Call back" & vbCrLf & "Task Co", c.SchedulerStorage1.Appointments.Items.Single().Subject)
+        Assert.Equal("You are currently viewing the alerts of Task Co" & Environment.NewLine & "There are 1 in the calender.", c.lblMessage.Text)
     End Sub
 
     ' Assign Task on a customer with no role asks for a role first; once it has one, Cancel on the

@@ -567,6 +567,14 @@ Public Class StockJobs
         Assert.Equal("45.5", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
         Assert.Equal("SD-715", s.Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
         Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        ' the same code again updates the item: its description, type and flags as the file gives them
+        Dim type = s.Scalar("SELECT sSTOCKTYPE FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id)
+        IO.File.WriteAllLines(file, {head.TrimEnd(","c),
+            "DOOR715,Shaker door 715 B,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,"})
+        s.WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        Assert.Contains("Codes Updated: 1", s.Saying(Sub() f.btnAddProds.PerformClick()).Last())
+        Dim d = s.Sql("SELECT sSHORTDESC, sSTOCKTYPE, sUSEEXPIRY, sUSEACT FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id)
+        Assert.Equal({"Shaker door 715 B", type, "False", "False"}, Enumerable.Range(0, 4).Select(Function(i) CStr(d.Fields(i).Value)))
         IO.File.Delete(file)
     End Sub
 

@@ -163,6 +163,12 @@ Public Class SystemOptionsJobs
                       "Assign this User to the Alert?", "The User was Assigned to the Alert."}, s.Boxes.Said.Skip(n))
         Assert.Equal(1, Count("SELECT COUNT(*) FROM s3USERALERTS a JOIN s3SYSTEMALERTS t ON t.SYSID = a.sALERTTYPE WHERE a.sUSERID = ? AND t.sALERTCODE = ?", s.Main.UserId, "BK"))
         Assert.Equal("System Administrator", f.lviewUsers.Items.Cast(Of ListViewItem)().Single().SubItems(1).Text)
+        ' another alert may not be updated to that code
+        f.txtAlertCode.Text = "RS" : f.txtAlertDesc.Text = "Restore finished"
+        s.Boxes.Run(Sub() Session.Click(f.btnSaveNew))
+        f.lviewSysAlerts.Items.Cast(Of ListViewItem)().Single(Function(a) a.SubItems(1).Text = "RS").Selected = True
+        f.txtAlertCode.Text = "BK"
+        Assert.Equal({"This Code already Exists. Please Enter another one."}, s.Saying(Sub() Session.Click(f.btnUpdate)))
     End Sub
 
     ' Sales Outlets adds an outlet of a division and customer type; an outlet number in use is refused.
