@@ -184,10 +184,14 @@ Public Class frmAlertAdmin
         rs.ActiveConnection = myDad.myConnection
         rs.Open("Select email from s3Staff where sysid = " & userID)
         If rs.EOF Then
+            rs.Close()
             Return "No email address found"
         Else
             rs.MoveFirst()
-            Return rs.Fields("email").Value
+            Dim email As Object = rs.Fields("email").Value
+            rs.Close()
+            If IsDBNull(email) Then Return "No email address found"
+            Return email
 
         End If
 
