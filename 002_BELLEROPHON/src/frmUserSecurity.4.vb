@@ -156,9 +156,9 @@ Partial Public Class frmUserSecurity
                 For i = 0 To GridViewForms.SelectedRowsCount - 1
                     If GridViewForms.GetSelectedRows(i) >= 0 Then
                         mySelRow = GridViewForms.GetSelectedRows(i)
+                        Dim btnRS As ADODB.Recordset = New ADODB.Recordset
                         Try
                             formID = GridViewForms.GetRowCellValue(mySelRow, "ID").ToString
-                            Dim btnRS As ADODB.Recordset = New ADODB.Recordset
                             Dim sQRY As String = "SELECT * FROM s3SECURITYBUTTONS WHERE fFORMID=" & formID
                             ' A keyset cursor is used so RecordCount holds the real count; a
                             ' forward-only cursor would report -1.
@@ -181,6 +181,7 @@ Partial Public Class frmUserSecurity
                             DelData("s3SECURITYFORMS", "SYSID=" & formID)
                             DelData("s3SECURITYBUTTONS", "fFORMID=" & formID)
                         Catch ex As Exception
+                            If (btnRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then btnRS.Close()
                             cMsgBoxOK("Ok", "There was an Error in Removing the Screen.", "Error", False, False)
                         End Try
                     End If
