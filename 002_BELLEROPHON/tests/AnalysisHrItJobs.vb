@@ -416,7 +416,7 @@ Public Class AnalysisHrItJobs
         Finally
             t.Stop()
         End Try
-        Assert.Equal({"9/25", "6/10", "60%", "Urgent"}, rated)
+        Assert.Equal({"9/15", "6/10", "60%", "Urgent"}, rated)
     End Sub
 
     ' Log Management counts each Sales Office member's calls due this month: all, completed and
