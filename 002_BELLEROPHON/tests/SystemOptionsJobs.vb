@@ -417,6 +417,15 @@ Public Class SystemOptionsJobs
         Assert.Equal(0, f.cboxAccess.Items.Count)
     End Sub
 
+    ' Users' Clear User Alerts with no user picked does nothing.
+    <Fact>
+    Public Sub UsersClearUserAlertsWantsAUser()
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmUserNew)(m, m.bbiUsers)
+        f.lviewUsers.SelectedItems.Clear()
+        Assert.Empty(s.Saying(Sub() Session.Click(f.BtnClearUserAlerts)))
+    End Sub
+
     ' User/Group Security's Group Admin adds a security group (not twice) and puts a user in it.
     <Fact>
     Public Sub UserGroupSecurityAddsAGroupWithAUser()
