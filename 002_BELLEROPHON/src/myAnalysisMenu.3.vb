@@ -32,6 +32,8 @@ Partial Public Class myAnalysisMenu
 
         Catch ex As Exception
 
+        Finally
+            If myRs.State = ADODB.ObjectStateEnum.adStateOpen Then myRs.Close()
         End Try
 
     End Sub
@@ -60,6 +62,8 @@ Partial Public Class myAnalysisMenu
             cbPeriodTo.Text = myCurrentPeriod
         Catch ex As Exception
 
+        Finally
+            If myRs.State = ADODB.ObjectStateEnum.adStateOpen Then myRs.Close()
         End Try
 
     End Sub
@@ -253,9 +257,9 @@ Partial Public Class myAnalysisMenu
         Dim myItem As ListViewItem
         Dim myPer As Double
         Dim myPerU As Double
+        Dim myRs As New ADODB.Recordset
         Try
 
-            Dim myRs As New ADODB.Recordset
             myRs.ActiveConnection = myDad.myConnection
             myListView.Items.Clear()
             myRs.Open(mySQL)
@@ -304,6 +308,8 @@ Partial Public Class myAnalysisMenu
         Catch ex As Exception
             ' Rows added before a failing row stay in the list.
             cMsgBoxOK("OK", "Error Contact support quote 0X923195233256F", "Error Populating " & myError, True, True)
+        Finally
+            If myRs.State = ADODB.ObjectStateEnum.adStateOpen Then myRs.Close()
         End Try
     End Sub
     ''' <summary>
