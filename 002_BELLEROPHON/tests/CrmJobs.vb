@@ -244,6 +244,22 @@ Public Class CrmJobs
         Assert.Equal(0, v.GridView1.RowCount)
     End Sub
 
+    ' Yes (done) on one of the customer's two open tasks leaves the customer's tab counting the other.
+    <Fact>
+    Public Sub ViewTasksCountsTheCustomersOtherOpenTask()
+        Dim f = NewCustomer("Two Task Co", "Trade")
+        AssignRole(f)
+        AssignTask(f)
+        AssignTask(f)
+        s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
+        Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
+        v.GridView1.FocusedRowHandle = 0
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
+        s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
+        Assert.Equal(1, v.GridView1.RowCount)
+        Assert.Equal("Customer Tasks (1)", f.xtpTasks.Text)
+    End Sub
+
     ' My CRM Alerts lists the open tasks assigned to the user, with their customer; the details of
     ' the one clicked show below the list.
     <Fact>
