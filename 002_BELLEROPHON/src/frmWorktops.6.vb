@@ -115,7 +115,8 @@ Partial Public Class frmWorktops
             Loop
             my_RECSET.Close()
         Catch ex As Exception
-
+            If (my_RECSET.State And ObjectStateEnum.adStateOpen) <> 0 Then my_RECSET.Close()
+            s3GBCode.cMsgBoxOK("Ok", "Error Loading Worktops.", "Error", False, False)
         End Try
         ' This sits outside the Try so the cursor is restored even when the query or fill fails.
         ' Rows added before a failure stay in the list.
@@ -125,10 +126,9 @@ Partial Public Class frmWorktops
         RefreshList()
     End Sub
     Private Sub tbLength_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbWaste.KeyPress, tbLength.KeyPress, tbKeep.KeyPress
-        ' Only characters with codes from 56 to 71, bounds excluded, are kept. Every other key,
-        ' Backspace included, is replaced by Chr(0) so the box ignores it. The same handler serves
-        ' tbWaste, tbLength and tbKeep.
-        If Asc(e.KeyChar) > 55 And Asc(e.KeyChar) < 72 Then
+        ' Only digits and Backspace are kept. Every other key is replaced by Chr(0) so the box
+        ' ignores it. The same handler serves tbWaste, tbLength and tbKeep.
+        If (Asc(e.KeyChar) > 46 And Asc(e.KeyChar) < 58) Or Asc(e.KeyChar) = 8 Then
             If e.KeyChar = "/" Then e.KeyChar = Chr(0)
         Else
             e.KeyChar = Chr(0)
@@ -136,7 +136,7 @@ Partial Public Class frmWorktops
     End Sub
     ''' <summary>
     ''' Returns the next purchase order number from the identity of s3POSEED. On failure it shows a
-    ''' message and returns 0, and the caller carries on with that number.
+    ''' message and returns 0, and the caller then stops.
     ''' </summary>
     Private Function GetNewPOSeed(ByRef myMain As frmBellerophon) As Long
         Dim my_CMD, myDelCMD As OleDb.OleDbCommand
@@ -205,6 +205,7 @@ Partial Public Class frmWorktops
         ' The PO number and the header SYSID come from separate seeds. Each line then takes a
         ' fresh seed of its own.
         myOrderNo = GetNewPOSeed(myDad).ToString
+        If myOrderNo = "0" Then Exit Sub
         myLID = s3GBCode.GetNewSeed(myDad).ToString
         myDueDate = Me.dtpReqDelDate.Value
         myReqDelDate = "'" & Format(myDueDate, "MM/dd/yyyy").ToString & "'"
@@ -261,10 +262,11 @@ Partial Public Class frmWorktops
         Catch ex As Exception
             myErrPOMain = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Main Details.", "Error", False, False)
+            Exit Sub
         End Try
 
-        ' This runs even when the header insert failed. There is no transaction, so if a line
-        ' fails, the loop stops and lines already written stay.
+        ' A header failure ends the save above. There is no transaction, so if a line fails,
+        ' the loop stops and lines already written stay.
         Try
             Dim i As Integer
             ' Lines are written from the last row to the first.
@@ -351,9 +353,9 @@ Partial Public Class frmWorktops
         Dim myErr As Boolean = False
 
         If myErr = False Then
-            ' Formatting and parsing strips the time of day, so any date today passes and only
-            ' earlier days are refused.
-            If CDate(Format(dtpReqDelDate.Value, "dd/MM/yyyy")) < CDate(Format(Now, "dd/MM/yyyy")) Then
+            ' Comparing only the date parts strips the time of day, so any date today passes and
+            ' only earlier days are refused.
+            If dtpReqDelDate.Value.Date < Now.Date Then
                 myErr = True
                 s3GBCode.cMsgBoxOK("Ok", "The Requested Delivery Date cannot be in the past.", "Date Error", False, False)
             End If
