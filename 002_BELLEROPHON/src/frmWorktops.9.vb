@@ -20,10 +20,11 @@ Partial Public Class frmWorktops
                     Dim sLine As String = myGlobalBox.Items(i)
                     If Mid$(sLine, 1, 7) = "Off Cut" Then
                         Try
-                            ' The key comes from characters 11 to 30 of the "LL" caption, not from
-                            ' the list line, so every "Off Cut" line deletes the row with that
-                            ' same SYSID.
+                            ' The key comes from characters 11 to 30 of the "LL" caption, cut at the
+                            ' colour name that follows it, not from the list line, so every "Off
+                            ' Cut" line deletes the row with that same SYSID.
                             myItemSYSID = Trim$(Mid$(myGlobalBox.Parent.Controls.Find("LL", True)(0).Text, 11, 20))
+                            myItemSYSID = Mid(myItemSYSID, 1, InStr(myItemSYSID & " ", " ") - 1)
                             Dim myCommand As New OleDb.OleDbCommand()
                             Dim strSQL As String = "DELETE FROM s3WORKOFFCUTS WHERE SYSID=?"
                             myCommand.Connection = myDad.myOleConnection
@@ -31,18 +32,20 @@ Partial Public Class frmWorktops
                             myCommand.Parameters.AddWithValue("SYSID", myItemSYSID)
                             myCommand.ExecuteScalar()
                         Catch ex As Exception
-
+                            cMsgBoxOK("OK", ex.ToString, "Error on delete", True, True)
+                            Exit Sub
                         End Try
                     End If
                 Next
             End If
-            ' Each list line carries the order-detail SYSID after its first "|", trimmed and cut
-            ' to 20 characters, so "Top 3000 | 12345" gives "12345". A line without "|" makes
-            ' InStr return 0, so the key is read from the start of the line.
+            ' Each piece line carries the order-detail SYSID after its first "|", trimmed and cut
+            ' to 20 characters, so "Top 3000 | 12345" gives "12345". Lines without "|" are
+            ' skipped.
             For i As Int16 = 0 To myGlobalBox.Items.Count - 1
                 Dim sLine As String = myGlobalBox.Items(i)
-                ' Each of the three updates has its own Try, so a failed statement stops neither
-                ' the next update nor the remaining lines, and no error is shown.
+                If InStr(sLine, "|") = 0 Then Continue For
+                ' Each of the three updates has its own Try. A failed statement shows a message
+                ' and stops the rest, leaving the batch panel open.
                 Try
                     Dim myCommand As New OleDb.OleDbCommand()
                     Dim strSQL As String = "UPDATE s3WORKTOPBATCH SET wDONE='" & "TRUE" & "' WHERE wORDDET=?"
@@ -51,7 +54,8 @@ Partial Public Class frmWorktops
                     myCommand.Parameters.AddWithValue("wORDDET", Trim$(Mid$(sLine, InStr(sLine, "|") + 1, 20)))
                     myCommand.ExecuteScalar()
                 Catch ex As Exception
-
+                    cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                    Exit Sub
                 End Try
                 Try
                     Dim myCommand As New OleDb.OleDbCommand()
@@ -61,7 +65,8 @@ Partial Public Class frmWorktops
                     myCommand.Parameters.AddWithValue("SYSID", Trim$(Mid$(sLine, InStr(sLine, "|") + 1, 20)))
                     myCommand.ExecuteScalar()
                 Catch ex As Exception
-
+                    cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                    Exit Sub
                 End Try
 
                 Try
@@ -72,7 +77,8 @@ Partial Public Class frmWorktops
                     myCommand.Parameters.AddWithValue("SYSID", Trim$(Mid$(sLine, InStr(sLine, "|") + 1, 20)))
                     myCommand.ExecuteScalar()
                 Catch ex As Exception
-
+                    cMsgBoxOK("OK", ex.ToString, "Error on update", True, True)
+                    Exit Sub
                 End Try
 
             Next
@@ -286,13 +292,13 @@ Partial Public Class frmWorktops
         ' A keyset cursor makes RecordCount report the real row count, which the check below
         ' relies on. A forward-only cursor would give -1.
         rsBatchSearch.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, -1)
-
+        Try
         lvBatchStat.Items.Clear()
 
         If rsBatchSearch.RecordCount > 0 Then
             rsBatchSearch.MoveFirst()
             While rsBatchSearch.EOF = False
-                Dim sOURCODE As String = CStr(rsBatchSearch.Fields("sOURCODE").Value)
+                Dim sOURCODE As String = rsBatchSearch.Fields("sOURCODE").Value.ToString
                 Dim lstLine As New ListViewItem(sOURCODE)
                 lstLine.SubItems.Add(rsBatchSearch.Fields("wLen").Value.ToString)
                 lstLine.SubItems.Add(rsBatchSearch.Fields("wBATCH").Value)
@@ -306,8 +312,9 @@ Partial Public Class frmWorktops
         Else
             cMsgBoxOK("Ok", "SO" & txtSOBatch.Text & " was not Found in any Batch's.", "Not Found", False, False)
         End If
-
-        rsBatchSearch.Close()
+        Finally
+            rsBatchSearch.Close()
+        End Try
 
     End Sub
 
@@ -318,12 +325,14 @@ Partial Public Class frmWorktops
     Private Sub dgvBatch_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvBatch.DoubleClick
         If dgvBatch.SelectedRows.Count > 0 Then
             Try
-                ' The first grid column is Batch No. Any failure while loading is swallowed, and
-                ' the tab then stays unchanged.
+                ' The first grid column is Batch No. A failure while loading shows a message,
+                ' clears the batch number, and the tab then stays unchanged.
                 tbBatchNo.Text = CStr(dgvBatch.SelectedRows(0).Cells(0).Value)
                 LoadMyBatch()
                 TabControl1.SelectedTab = tpPlan
             Catch ex As Exception
+                tbBatchNo.Text = ""
+                cMsgBoxOK("OK", ex.ToString, "Error on load", True, True)
             End Try
         End If
     End Sub
