@@ -942,6 +942,19 @@ Public Class ManufacturingJobs
         add("2.4")
         Assert.Equal(1, s.Boxes.Said.Count - n)
         Assert.Equal({"2.4", "White", "WT3000"}, {0, 1, 2}.Select(Function(i) f.lvOffCuts.Items(0).SubItems(i).Text))
+        ' Remove takes the offcut picked off the list
+        f.lvOffCuts.Items(0).Selected = True
+        s.Boxes.Run(Sub() f.btRemove.PerformClick())
+        Assert.Equal(0, f.lvOffCuts.Items.Count)
+    End Sub
+
+    ' Worktops' stock length, waste and keep boxes take the digits typed.
+    <Fact>
+    Public Sub WorktopsTakesDigitsInTheLengthBoxes()
+        Dim f = Session.Find(Of frmWorktops1)(Open("Worktops"))
+        Dim typed = New KeyPressEventArgs("3"c)
+        Session.Invoke(f.tbLength, "OnKeyPress", typed)
+        Assert.Equal("3"c, typed.KeyChar)
     End Sub
 
     ' New Process List's Explode batches a picked order: the made-in parts of its units' bills of
