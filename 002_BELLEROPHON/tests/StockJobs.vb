@@ -394,6 +394,24 @@ Public Class StockJobs
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
+    ' Stock Records' Copy tools: an item's colours copied from the item itself stay on it.
+    <Fact>
+    Public Sub StockRecordsCopiesAnItemsColoursOntoItself()
+        Dim id = StockItemWithARange(164, "DRESSER3", "Pine")
+        Dim c = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
+        c.tbColourName.Text = "Teal"
+        c.tbCode.Text = "TEA"
+        c.tbDescription.Text = "Teal"
+        c.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() c.btAdd.PerformClick()))
+        Dim f = FindItem("DRESSER3")
+        Assert.Empty(s.PickingRow("Teal", Sub() s.Clicking(f.btAddColourSelection)))
+        Session.Reveal(f.tbCopy3)
+        f.tbCopy3.Text = "DRESSER3"
+        Assert.Equal({"Copied"}, s.Clicking(f.btCopy3))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id))
+    End Sub
+
     ' Stock Records' BOM tree shows each part under its own parent: an item with two legs, one leg
     ' with one foot and the other with two, lists each foot under its leg.
     <Fact>
