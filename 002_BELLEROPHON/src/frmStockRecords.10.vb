@@ -15,10 +15,10 @@ Partial Public Class frmStockRecords
             lShortDesc.Text = ""
             lShortDescBOM.Text = ""
             R.MoveFirst()
-            iCode = R.Fields("sOURCODE").Value
+            iCode = Convert.ToString(R.Fields("sOURCODE").Value)
             lProductCode.Text = iCode
-            lShortDesc.Text = R.Fields("sSHORTDESC").Value
-            lShortDescBOM.Text = R.Fields("sSHORTDESC").Value
+            lShortDesc.Text = Convert.ToString(R.Fields("sSHORTDESC").Value)
+            lShortDescBOM.Text = Convert.ToString(R.Fields("sSHORTDESC").Value)
 
             ' The documents grid is only repopulated when frmDoc is linked to a different stock
             ' record, so reselecting the same item keeps its grid and tab text.
