@@ -172,9 +172,9 @@ Partial Public Class frmStockRecords
                 mySQL += "WHERE s3STOCKDESCRIPTION.sSTOCKID=" & myRS.Fields("bCHILD").Value.ToString
 
                 myRS1.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
-                ' A child with no description row makes MoveFirst fail. The outer catch then ends
-                ' the listing, and rows already added stay.
-                myRS1.MoveFirst()
+                ' A child with no description row adds nothing and the listing carries on with
+                ' the next line.
+                If Not myRS1.EOF Then myRS1.MoveFirst()
                 ' One list row is added per description row of the child, so a child with several
                 ' structure rows appears more than once.
                 Do While Not myRS1.EOF()
@@ -265,7 +265,7 @@ Partial Public Class frmStockRecords
 
                     myListViewItem.SubItems.Add("£" & cost.ToString)
 
-                    myListViewItem.SubItems.Add(myRS.Fields("cCODE").Value)
+                    myListViewItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("cCODE").Value))
                     lvColours.Items.Add(myListViewItem)
                     myRS1.MoveNext()
                 Loop
