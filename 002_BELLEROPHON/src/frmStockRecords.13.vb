@@ -300,7 +300,8 @@ Partial Public Class frmStockRecords
                 fs = New System.IO.FileStream(cnstFILEPATH & "s3TmpImg.tmp", IO.FileMode.Open, IO.FileAccess.Read)
 
                 objImage = Image.FromStream(fs)
-                pbDrawing.Image = objImage
+                pbDrawing.Image = New Bitmap(objImage)
+                objImage.Dispose()
 
                 fs.Close()
                 lNoImage.Visible = False
