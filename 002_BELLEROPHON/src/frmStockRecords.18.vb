@@ -370,7 +370,7 @@ Partial Public Class frmStockRecords
             Else
                 myCostTrans.Commit()
             End If
-            myCosts.Dispose()
+            myRecost.Dispose()
             UpdateRANGES(iStockSYSCODE)
             Cursor.Current = Cursors.Default
         End If
