@@ -178,7 +178,7 @@ Partial Public Class frmStockRecords
 
     Public Function FixNum(ByVal myNum As Double) As String
         Try
-            Return myNum.ToString
+            Return myNum.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             Return "0.0"
         End Try
