@@ -244,7 +244,7 @@ Partial Public Class frmStockRecords
                         sSQL = "SELECT SYSID FROM s3ROUTESTAGES WHERE rROUTECODE='" + Replace(sPartValues(0), "'", "''") + "'"
                         myCommand.CommandText = sSQL
                         myCommand.Connection = myDad.myOleConnection
-                        Dim iStage As Long
+                        Dim iStage As Long = 0
                         Try
                             iStage = myCommand.ExecuteScalar()
 
@@ -252,14 +252,17 @@ Partial Public Class frmStockRecords
                             cMsgBoxOK("OK", "There was an error retrieving the routing information", "Error", False, False)
                         End Try
                         ' The routing row takes its own seed from GetNewSeed, separate from the
-                        ' stock SYSID, and is stamped with the import time.
-                        sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" & sNewNumber.ToString & "," & iStage.ToString & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString() & ")"
-                        myCommand.CommandText = sSQL
-                        Try
-                            myCommand.ExecuteNonQuery()
-                        Catch ex As Exception
-                            cMsgBoxOK("OK", "There was an error inserting the routing information", "Error", False, False)
-                        End Try
+                        ' stock SYSID, and is stamped with the import time. When no stage
+                        ' matches, iStage stays 0 and no routing row is inserted.
+                        If iStage <> 0 Then
+                            sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" & sNewNumber.ToString & "," & iStage.ToString & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString() & ")"
+                            myCommand.CommandText = sSQL
+                            Try
+                                myCommand.ExecuteNonQuery()
+                            Catch ex As Exception
+                                cMsgBoxOK("OK", "There was an error inserting the routing information", "Error", False, False)
+                            End Try
+                        End If
                     End If
                 End If
 
