@@ -161,11 +161,13 @@ Partial Public Class frmStockRecords
         Try
             oleDpcnRec.Open(sQ2, oleDpCN, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
             Try
-                ' MoveFirst throws on an empty recordset, so a product with no PARTS rows shows
-                ' "Product does not exist!". An error thrown by ImportBom shows the same message.
-                oleDpcnRec.MoveFirst()
+                ' A product with no PARTS rows imports no parts. An error thrown by ImportBom
+                ' shows "Product does not exist!".
+                If oleDpcnRec.RecordCount > 0 Then
+                    oleDpcnRec.MoveFirst()
 
-                ImportBom(oleDpcnRec, CLng(sCODE), bPublish)
+                    ImportBom(oleDpcnRec, CLng(sCODE), bPublish)
+                End If
 
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Product does not exist!", "Error in import", False, False)
