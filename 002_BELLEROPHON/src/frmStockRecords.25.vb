@@ -164,8 +164,10 @@ Partial Public Class frmStockRecords
             ' Average cost per part is (labour + overhead) / total parts. For example, 50000 +
             ' 25000 over 1600 parts is 46.875, shown as "46.88". With "#.##" a result below 1 has
             ' no leading zero, so 0.5 shows as ".5".
-            Me.tbTotAv.Text = Format((CDbl(Me.tbLabour.Text) + CDbl(Me.tbOver.Text)) / Me.tbTot.Text, "#.##")
-            UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", Me.tbTotAv.Text)
+            If iCnt > 0 Then
+                Me.tbTotAv.Text = Format((CDbl(Me.tbLabour.Text) + CDbl(Me.tbOver.Text)) / Me.tbTot.Text, "#.##")
+                UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", Me.tbTotAv.Text)
+            End If
 
 
         Catch ex As Exception
