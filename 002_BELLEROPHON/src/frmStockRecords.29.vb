@@ -26,6 +26,7 @@ Partial Public Class frmStockRecords
                 rs.MoveNext()
             Loop
         End If
+        rs.Close()
     End Sub
 
     Private Sub btnDelLvlLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelLvlLoc.Click
@@ -140,7 +141,8 @@ Partial Public Class frmStockRecords
 
     ''' <summary>
     ''' Writes the zero-based display position of every routing row into ORDER, keyed by the SYSID
-    ''' held in subitem 4. A failure on one row is ignored and the loop moves to the next.
+    ''' held in subitem 4. A failure stops the loop and shows an error box, so the stored order
+    ''' can end up only partly updated.
     ''' </summary>
     Sub Reorderlist()
         Dim intLoop As Integer = 0
@@ -155,6 +157,8 @@ Partial Public Class frmStockRecords
             Try
                 rsCMD.ExecuteScalar()
             Catch ex As Exception
+                cMsgBoxOK("Ok", "Error Changing Order of Item.", "Error")
+                Exit For
             End Try
 
         Next
@@ -270,6 +274,7 @@ Partial Public Class frmStockRecords
                 rsCMD.ExecuteScalar()
                 UpdateUserMod()
             Catch ex As Exception
+                cMsgBoxOK("Ok", "Error Updating the Expiry Date.", "Error")
             End Try
         End If
 
@@ -528,7 +533,7 @@ Partial Public Class frmStockRecords
                     ' Made-in components are costed per colour through the MADEIN procedures.
                     ' Other components use the RANGE procedures, which take no colour, so they add
                     ' the same amount to every colour.
-                    If rsCMD.ExecuteScalar = True Then
+                    If FixNullBool(rsCMD.ExecuteScalar) = True Then
                         ' A costType other than the three listed adds nothing, so the row is
                         ' written with cost 0 under that costType name.
                         Select Case costType
