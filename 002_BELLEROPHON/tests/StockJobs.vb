@@ -394,6 +394,24 @@ Public Class StockJobs
         Assert.Equal({"16", "Average"}, Enumerable.Range(0, 2).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
+    ' Stock Records' Copy tools: an item's colours copied from the item itself stay on it.
+    <Fact>
+    Public Sub StockRecordsCopiesAnItemsColoursOntoItself()
+        Dim id = StockItemWithARange(164, "DRESSER3", "Pine")
+        Dim c = Session.Find(Of frmColours)(s.OpenFresh(Stock, "Colours"))
+        c.tbColourName.Text = "Teal"
+        c.tbCode.Text = "TEA"
+        c.tbDescription.Text = "Teal"
+        c.ChkAvailable.Checked = True
+        Assert.Equal({"Save the Details as a New Colour?", "The New Colour Details were Saved."}, s.Saying(Sub() c.btAdd.PerformClick()))
+        Dim f = FindItem("DRESSER3")
+        Assert.Empty(s.PickingRow("Teal", Sub() s.Clicking(f.btAddColourSelection)))
+        Session.Reveal(f.tbCopy3)
+        f.tbCopy3.Text = "DRESSER3"
+        Assert.Equal({"Copied"}, s.Clicking(f.btCopy3))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM s3STOCKCOLOURS WHERE sSTOCKID = ?", id))
+    End Sub
+
     ' Stock Records' BOM tree shows each part under its own parent: an item with two legs, one leg
     ' with one foot and the other with two, lists each foot under its leg.
     <Fact>
@@ -463,6 +481,15 @@ Public Class StockJobs
         Assert.Equal({"HINGE9 GOODS IN 2 Standard 4 6", "HINGE9 GOODS IN 4 Standard 0 4",
                       "PLINTH1 BOOK IN 8 Plain 0 8", "PLINTH1 STOCK TAKE -1 Plain 8 7",
                       "SHELF1 BOOK IN 5 Classic 0 5", "SHELF1 BOOK OUT -2 Classic 5 3"}, rows)
+        ' Two move types and one stock type ticked: that type's moves of those two kinds.
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chFilterBy.Items
+            item.CheckState = If({"BOOK IN", "BOOK OUT"}.Contains(CStr(item.Value)), CheckState.Checked, CheckState.Unchecked)
+        Next
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chkStockTypes.Items
+            item.CheckState = If(CStr(item.Value) = "Type of SHELF1", CheckState.Checked, CheckState.Unchecked)
+        Next
+        Assert.Empty(s.Saying(Sub() f.btnReloadGrid.PerformClick()))
+        Assert.Equal({"SHELF1 BOOK IN", "SHELF1 BOOK OUT"}, Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "PRODUCT CODE")) & " " & CStr(v.GetRowCellValue(i, "MoveType"))).OrderBy(Function(x) x, StringComparer.Ordinal))
     End Sub
 
     ' A stock take counts what a location holds: listed, published, loaded back, the count of 7
@@ -558,6 +585,14 @@ Public Class StockJobs
         Assert.Equal("45.5", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("Import Shaker")))
         Assert.Equal("SD-715", s.Scalar("SELECT sSUPPCODE FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId))
         Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "DOOR716"))
+        ' the same code again updates the item: its description, type and flags as the file gives them
+        Dim type = s.Scalar("SELECT sSTOCKTYPE FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id)
+        IO.File.WriteAllLines(file, {head.TrimEnd(","c),
+            "DOOR715,Shaker door 715 B,Shaker door 715 x 497,97,True,False,False,True,K,45.50,20.00,18.00,Import Supplies,IMP01,True,SD-715,Door 715,1,1,1,5,10,2,Import Shaker,False,,False,"})
+        s.WithFile("Open", file, Sub() f.btnChooseFile.PerformClick())
+        Assert.Contains("Codes Updated: 1", s.Saying(Sub() f.btnAddProds.PerformClick()).Last())
+        Dim d = s.Sql("SELECT sSHORTDESC, sSTOCKTYPE, sUSEEXPIRY, sUSEACT FROM s3STOCKDESCRIPTION WHERE sSTOCKID = ?", id)
+        Assert.Equal({"Shaker door 715 B", type, "False", "False"}, Enumerable.Range(0, 4).Select(Function(i) CStr(d.Fields(i).Value)))
         IO.File.Delete(file)
     End Sub
 
