@@ -252,7 +252,7 @@ Partial Public Class frmViewTasks
                         ' childTaskID, the rule id, not the new assignment id.
                         sSQL = "UPDATE AGCAMPAIGNS SET SYSCURRTASKID = " & iNewSeed & " WHERE SYSCAMPAIGNID = " & iCampaignID & ";"
                         sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'Task " & Replace(sTaskName, "'", "''") & " completed (successfully).'," & myDad.UserId & ");"
-                        sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(cName, "'", "''") & " raised and assigned to " & Replace(GetText("forename + ' ' + surname", "s3Staff", "sysid = " & iStaffID, myDad), "'", "''") & "'," & myDad.UserId & ");"
+                        sSQL = sSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & iCampaignID & ", " & childTaskID & " , '" & Format(DateTime.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(cName, "'", "''") & " raised and assigned to " & Replace(GetText("FORENAME", "s3Staff", "SYSID = " & iStaffID, myDad) & " " & GetText("SURNAME", "s3Staff", "SYSID = " & iStaffID, myDad), "'", "''") & "'," & myDad.UserId & ");"
                         cmd.Connection = myDad.myOleConnection
                         cmd.CommandText = sSQL
                         cmd.ExecuteScalar()

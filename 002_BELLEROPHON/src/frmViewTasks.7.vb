@@ -231,7 +231,7 @@ Partial Public Class frmViewTasks
 
                         newTaskSQL = "UPDATE AGCAMPAIGNS SET SYSCURRTASKID = " & newTaskID & " WHERE SYSCAMPAIGNID = " & SysCampaignID & ";"
                         newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'Task " & Replace(tmpSTR, "'", "''") & " completed (failure).'," & myDad.UserId & ");"
-                        newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(TaskName, "'", "''") & " raised and assigned to " & Replace(GetText("forename + ' ' + surname", "s3Staff", "sysid = " & assignID, myDad), "'", "''") & "'," & myDad.UserId & ");"
+                        newTaskSQL = newTaskSQL & " INSERT INTO AGCAMPAIGNHISTORY(SYSCAMPAIGNHISTORY, SYSCAMPAIGNID, SYSTASKID, DDATE,sAction, userID) VALUES (" & GetNewSeed(myDad) & ", " & SysCampaignID & ", " & childTaskID & " , '" & Format(Date.Now, cnstDTBINFORMAT) & "', 'New task " & Replace(TaskName, "'", "''") & " raised and assigned to " & Replace(GetText("FORENAME", "s3Staff", "SYSID = " & assignID, myDad) & " " & GetText("SURNAME", "s3Staff", "SYSID = " & assignID, myDad), "'", "''") & "'," & myDad.UserId & ");"
 
                         cmdNewTask.Connection = myDad.myOleConnection
                         cmdNewTask.CommandText = newTaskSQL
