@@ -48,7 +48,7 @@ Partial Public Class frmStockRecords
                     cMsgBoxOK("Ok", "There was an Error Adding the Image File.", "Error", False, False)
                 Finally
                     If myRecordSet.State <> ObjectStateEnum.adStateClosed Then
-                        If myRecordSet.EditMode <> EditModeEnum.adEditNone Then myRecordSet.CancelUpdate()
+                        If Not myRecordSet.EOF AndAlso myRecordSet.EditMode <> EditModeEnum.adEditNone Then myRecordSet.CancelUpdate()
                         myRecordSet.Close()
                     End If
                     If adostream IsNot Nothing Then

@@ -327,14 +327,14 @@ Partial Public Class frmStockRecords
             bstream.LoadFromFile((sImagePath))
             rsTemp.Fields("sIMAGE").Value = bstream.Read
             rsTemp.Update()
-            rsTemp.Close()
-            bstream.Close()
-            bstream = Nothing
         Catch ex As Exception
 
         Finally
             If bstream IsNot Nothing AndAlso bstream.State = ObjectStateEnum.adStateOpen Then bstream.Close()
-            If rsTemp.State = ObjectStateEnum.adStateOpen Then rsTemp.Close()
+            If rsTemp.State = ObjectStateEnum.adStateOpen Then
+                If Not rsTemp.EOF AndAlso rsTemp.EditMode <> EditModeEnum.adEditNone Then rsTemp.CancelUpdate()
+                rsTemp.Close()
+            End If
         End Try
     End Sub
 

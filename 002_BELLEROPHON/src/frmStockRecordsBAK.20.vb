@@ -398,7 +398,7 @@ Partial Public Class frmStockRecordsBAK
                 Catch ex As Exception
                     If BS IsNot Nothing AndAlso BS.State = ADODB.ObjectStateEnum.adStateOpen Then BS.Close()
                     If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
-                        If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+                        If Not rs.EOF AndAlso rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
                         rs.Close()
                     End If
                     cMsgBoxOK("Ok", "There was an Error Adding the Image File.", "Error", False, False)

@@ -226,7 +226,7 @@ Partial Public Class frmStockRecordsBAK
         Catch ex2 As Exception
             If istmBinary.State = ADODB.ObjectStateEnum.adStateOpen Then istmBinary.Close()
             If Rs.State = ADODB.ObjectStateEnum.adStateOpen Then
-                If Rs.EditMode <> ADODB.EditModeEnum.adEditNone Then Rs.CancelUpdate()
+                If Not Rs.EOF AndAlso Rs.EditMode <> ADODB.EditModeEnum.adEditNone Then Rs.CancelUpdate()
                 Rs.Close()
             End If
         End Try
