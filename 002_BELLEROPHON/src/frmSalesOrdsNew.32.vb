@@ -58,12 +58,12 @@ Partial Public Class frmSalesOrdsNew
             Do While adoPromos.EOF = False
                 If iPromoValType = 0 Then
                     dCurrListPrice = myVal
-                    UpdateData("s3ORDERDETAIL", "sTOTALDISC", "sTOTALDISC" + myStrSym + myVal.ToString, "SYSID=" + adoPromos.Fields("SYSID").Value.ToString)
+                    UpdateData("s3ORDERDETAIL", "sTOTALDISC", "sTOTALDISC" + myStrSym + myVal.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" + adoPromos.Fields("SYSID").Value.ToString)
                 End If
                 If iPromoValType = 1 Then
                     dCurrListPrice = CDbl((adoPromos.Fields("sLIST").Value * myVal) / 100)
                     dCurrListPrice = CDbl(Format(dCurrListPrice, "0.00"))
-                    UpdateData("s3ORDERDETAIL", "sTOTALDISC", "sTOTALDISC" + myStrSym + dCurrListPrice.ToString, "SYSID=" + adoPromos.Fields("SYSID").Value.ToString)
+                    UpdateData("s3ORDERDETAIL", "sTOTALDISC", "sTOTALDISC" + myStrSym + dCurrListPrice.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" + adoPromos.Fields("SYSID").Value.ToString)
                 End If
 
                 If bCalcPrices = True Then

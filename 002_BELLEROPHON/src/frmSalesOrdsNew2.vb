@@ -183,12 +183,12 @@ Partial Public Class frmSalesOrdsNew
                 Else
                     NetVal = 0
                 End If
-                UpdateData("s3ORDERDETAIL", "sLIST", ListTotal.ToString, "SYSID=" & OrdID)
-                UpdateData("s3ORDERDETAIL", "sTOTALDISC", NetVal.ToString, "SYSID=" & OrdID)
+                UpdateData("s3ORDERDETAIL", "sLIST", ListTotal.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & OrdID)
+                UpdateData("s3ORDERDETAIL", "sTOTALDISC", NetVal.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & OrdID)
                 UpdateData("s3ORDERDETAIL", "SYSCURRENCIES", CurrID.ToString, "SYSID=" & OrdID)
                 UpdateData("s3ORDERDETAIL", "sEXCHRATE", ConvRate.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & OrdID)
                 If iOrdStatus <> cnstLIVEORDER And iOrdStatus <> cnstCOMPORDER And iOrdStatus <> cnstDELIVERED Then
-                    UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString, "SYSID=" & OrdID)
+                    UpdateData("s3ORDERDETAIL", "sVATRATE", cnstVATVALUE.ToString(System.Globalization.CultureInfo.InvariantCulture), "SYSID=" & OrdID)
                 End If
                 If Not bIgnores Then
                     If bCalcPrices Then

@@ -186,7 +186,7 @@ Partial Public Class frmStockRecordsNew
 
         If Me.grdViewRangesPopup.Columns.Count > 1 Then
             'sets the width of checkbox bar to auto size
-            Me.grdViewRangesPopup.Columns("colCheck").VisibleIndex = 0
+            Me.grdViewRangesPopup.Columns("Check").VisibleIndex = 0
 
         End If
 
