@@ -336,7 +336,7 @@ Partial Public Class frmSalesOrdsNew
                                     ' handing code is used only when that is blank. ITEM1 adds the
                                     ' handle and ITEM2 adds the drawer.
                                     sHandingCode = GetText("s3ORDERHANDING", "hCODE", "SYSID=" & rst2.Fields("BOMHANDING").Value.ToString)
-                                    If sHandingCode = "" AndAlso Not IsDBNull(rst.Fields("hCODE").Value) Then sHandingCode = CStr(rst.Fields("hCODE").Value)
+                                    If sHandingCode = "" Then sHandingCode = FixNull(rst.Fields("hCODE").Value)
                                     sWhat = WhichHandle(FixNull(sHandingCode))
                                     If sWhat = "ITEM1" Then
                                         lBOMQTY = rst2.Fields("BOMQTY").Value

@@ -218,14 +218,10 @@ Partial Public Class frmSalesOrdsNew
                         Dim bHaveNewLine As Boolean = False
                         myCalcID = IsProdTypeCalc(Me.lblITEMTYPEID.Text)
                         If myCalcID <> 0 Then
-                            If bIgnoreDiscCheck = True Then
+                            If bIgnoreDiscCheck = True OrElse myListPrice <> 0 Then
                                 myPreSEED = Format(myListPrice, "0.00") * CDbl(txtQty.Text)
                             Else
-                                If myListPrice <> 0 Then
-                                    myPreSEED = Format(myListPrice, "0.00") * CDbl(txtQty.Text)
-                                Else
-                                    myPreSEED = (myItemHand * CDbl(txtQty.Text))
-                                End If
+                                myPreSEED = (myItemHand * CDbl(txtQty.Text))
                             End If
 
                             If bCalcPrices = True Then

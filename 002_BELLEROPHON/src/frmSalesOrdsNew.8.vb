@@ -261,13 +261,9 @@ Partial Public Class frmSalesOrdsNew
 
             ' bCalcPrices and bUseOutletDisc come from the type of the customer's sales outlet,
             ' not the customer's own type.
-            If Not IsDBNull(myTypeSet.Fields("bSOAUTOCALC").Value) AndAlso myTypeSet.Fields("bSOAUTOCALC").Value = True Then
-                bCalcPrices = True
-            Else
-                bCalcPrices = False
-            End If
+            bCalcPrices = FixNullBool(myTypeSet.Fields("bSOAUTOCALC").Value)
 
-            If Not IsDBNull(myTypeSet.Fields("bUSEOUTLETDISC").Value) AndAlso myTypeSet.Fields("bUSEOUTLETDISC").Value = True Then
+            If FixNullBool(myTypeSet.Fields("bUSEOUTLETDISC").Value) Then
                 bUseOutletDisc = True
                 ' OUTLETCUSTID is the customer record whose CUSTOMERNO matches the outlet's
                 ' CUSTOMERNO. iOutletID stays 0 when the outlet discount is not used.

@@ -836,9 +836,6 @@ Public Class frmShortcutPage
                 SwapOrder(True, CShort(myGlobalLbl.AccessibleName))
                 refreshShortcutList()
                 myDad.refreshShortcutList()
-                ' refreshShortcutList rebuilt every label, so the selection is found again by key
-                ' and myGlobalLbl is pointed at the new label.
-                ReSelectLabel(myGlobalLbl.Tag)
 
             End If
         End If
@@ -852,7 +849,6 @@ Public Class frmShortcutPage
                 SwapOrder(False, CShort(myGlobalLbl.AccessibleName))
                 refreshShortcutList()
                 myDad.refreshShortcutList()
-                ReSelectLabel(myGlobalLbl.Tag)
 
             End If
         End If

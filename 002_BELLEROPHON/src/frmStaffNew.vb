@@ -125,7 +125,7 @@ Public Class frmStaffNew
                 For EachItem = 0 To myCount - 1
                     myText = myADO.Fields("FORENAME").Value + " " + myADO.Fields("SURNAME").Value
                     myDivision = myADO.Fields("DIVISION").Value
-                    myDepartment = FixNull(myADO.Fields("DEPARTMENT").Value.ToString)
+                    myDepartment = FixNull(myADO.Fields("DEPARTMENT").Value)
                     myUserID = myADO.Fields("SYSID").Value
                     myitem = New ListViewItem(myUserID.ToString, 0)
                     ' Enabled staff show green and disabled staff red; a null ENABLED is read

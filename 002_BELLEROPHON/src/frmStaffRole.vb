@@ -252,13 +252,7 @@ Public Class frmStaffRole
     End Sub
 
     Private Sub btnUpdateRole_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdateRole.Click
-        If lsbRoleEdit.SelectedItem Is Nothing Then
-            cMsgBoxOK("OK", "Please Select A Role.", "Error", False, False)
-        ElseIf txtCustRole.Text <> "" Then
-            updateRole()
-        Else
-            cMsgBoxOK("OK", "New Role Cannot Be Blank.", "Error", False, False)
-        End If
+        btnUpdate_Click(sender, e)
     End Sub
 
     Private Sub lsbRoleEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsbRoleEdit.Click

@@ -142,20 +142,16 @@ Public Class frmStockCosting
 
             ' An error in the batch is passed on to the caller. The label and the colours page are only
             ' refreshed when the batch succeeds.
-            Try
-                cmd.ExecuteScalar()
-                LabelControl8.Text = "Last costing run: " & costType
-                frmStock.frmColours.updatePage(frmStock.recordID)
-            Catch ex As Exception
-                Throw
-            End Try
+            cmd.ExecuteScalar()
+            LabelControl8.Text = "Last costing run: " & costType
+            frmStock.frmColours.updatePage(frmStock.recordID)
 
         End If
 
         Finally
         'we need to close the recordset
         cmd.Connection.Close()
-        If adoCN.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCN.Close()
+        adoCN.Close()
         End Try
         pbBatch.Position = pbBatch.Properties.Minimum
     End Sub

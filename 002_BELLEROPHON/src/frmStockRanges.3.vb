@@ -375,9 +375,6 @@ Partial Public Class frmStockRanges
                         ' Marks the stock record as changed so the save prompt appears on the next
                         ' range or supplier change.
                         frmStock.updateMade()
-
-                        myCMD.CommandText = mySQL
-                        myCMD.ExecuteScalar()
                     Catch ex As Exception
                         cMsgBoxOK("OK", "Error updating the default supplier.", "Error", True, True)
                     End Try

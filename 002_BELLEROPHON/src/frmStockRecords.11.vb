@@ -433,8 +433,8 @@ Partial Public Class frmStockRecords
                         ' the mean of those minimums becomes the cost price. For example, rows (5,
                         ' 6) and (7, 4) add 5 and 4, so the cost is 9 / 2 = 4.50. When the two are
                         ' equal, the commercial value is taken, which is the same amount.
-                        Dim dRetail As Double = If(IsDBNull(rsMain.Fields("sRETAILCOST").Value), 0.0, rsMain.Fields("sRETAILCOST").Value)
-                        Dim dComm As Double = If(IsDBNull(rsMain.Fields("sCOMMCOST").Value), 0.0, rsMain.Fields("sCOMMCOST").Value)
+                        Dim dRetail As Double = s3GBCode.FixNullDbl(rsMain.Fields("sRETAILCOST").Value)
+                        Dim dComm As Double = s3GBCode.FixNullDbl(rsMain.Fields("sCOMMCOST").Value)
                         If dRetail < dComm Then
                             lTOTRETAIL = lTOTRETAIL + dRetail
                         Else

@@ -77,17 +77,17 @@ Partial Public Class frmStockRecords
         Return myValue
     End Function
 
+    Private Function LastBomNode(ByVal key As String) As TreeNode
+        Dim found As TreeNode() = tvBom.Nodes.Find(key, True)
+        Return found(found.Length - 1)
+    End Function
+
     ''' <summary>
     ''' Rebuilds the BOM tree beneath the node keyed "K" plus nodeno. Keys carry the depth, not the
     ''' part, so every node added at depth n+1 shares the key "K" &amp; (n+1), and each parent is
     ''' the last node found with that depth key. A part is recursed into when it has sub-parts,
     ''' unless its only listed sub-part is itself.
     ''' </summary>
-    Private Function LastBomNode(ByVal key As String) As TreeNode
-        Dim found As TreeNode() = tvBom.Nodes.Find(key, True)
-        Return found(found.Length - 1)
-    End Function
-
     Private Sub UpdateTVBom(ByVal RecNo As Long, ByVal nodeno As Integer)
         Dim myListView As ListView
         Dim myListView1 As ListView

@@ -16,11 +16,9 @@ Partial Public Class frmStockRecords
             adRecordset.MoveFirst()
             iStockSYSCODE = adRecordset.Fields("SYSID").Value
             UpdateTabs(iStockSYSCODE)
-            adRecordset.Close()
             edgechecks()
-        Else
-            adRecordset.Close()
         End If
+        adRecordset.Close()
 
 
     End Sub
@@ -194,10 +192,8 @@ Partial Public Class frmStockRecords
             adRecordset.MoveFirst()
             iStockSYSCODE = adRecordset.Fields("sSTOCKID").Value
             UpdateTabs(iStockSYSCODE)
-            adRecordset.Close()
-        Else
-            adRecordset.Close()
         End If
+        adRecordset.Close()
     End Sub
 
 #End Region

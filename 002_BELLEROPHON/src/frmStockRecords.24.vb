@@ -216,11 +216,7 @@ Partial Public Class frmStockRecords
 
                             partCostTask.Connection = myDad.myOleConnection
                             partCostTask.CommandText = mySql
-                            Try
-                                totalCost = totalCost + partCostTask.ExecuteScalar
-                            Catch myE As Exception
-                                Throw
-                            End Try
+                            totalCost = totalCost + partCostTask.ExecuteScalar
                         End If
 
                         totalPartQuantity = totalPartQuantity + 1
@@ -239,11 +235,7 @@ Partial Public Class frmStockRecords
                             End If
                             BoughtCostTask.Connection = myDad.myOleConnection
                             BoughtCostTask.CommandText = mySql
-                            Try
-                                totalCost = totalCost + BoughtCostTask.ExecuteScalar
-                            Catch myE As Exception
-                                Throw
-                            End Try
+                            totalCost = totalCost + BoughtCostTask.ExecuteScalar
                         End If
                     End If
                 Next

@@ -284,7 +284,7 @@ Partial Public Class frmStockRecords
             While RSET1.EOF = False
                 ' A groove is listed only when its x or y is non-zero. Its cell reads x, y and z
                 ' joined by "x", so 5, 3, 2 shows as "5x3x2".
-                If (IsDBNull(RSET1.Fields("sGROOVE1x").Value) OrElse RSET1.Fields("sGROOVE1x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE1y").Value) OrElse RSET1.Fields("sGROOVE1y").Value = 0) Then
+                If (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE1x").Value) = 0) And (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE1y").Value) = 0) Then
                     tstGroove1 = ""
                     tstGroove5 = ""
                     tstGroove9 = ""
@@ -294,7 +294,7 @@ Partial Public Class frmStockRecords
                     tstGroove9 = s3GBCode.FixNull(RSET1.Fields("sGROOVE1z").Value).ToString
                 End If
 
-                If (IsDBNull(RSET1.Fields("sGROOVE2x").Value) OrElse RSET1.Fields("sGROOVE2x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE2y").Value) OrElse RSET1.Fields("sGROOVE2y").Value = 0) Then
+                If (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE2x").Value) = 0) And (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE2y").Value) = 0) Then
                     tstGroove2 = ""
                     tstGroove6 = ""
                     tstGroove10 = ""
@@ -304,7 +304,7 @@ Partial Public Class frmStockRecords
                     tstGroove10 = s3GBCode.FixNull(RSET1.Fields("sGROOVE2z").Value).ToString
                 End If
 
-                If (IsDBNull(RSET1.Fields("sGROOVE3x").Value) OrElse RSET1.Fields("sGROOVE3x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE3y").Value) OrElse RSET1.Fields("sGROOVE3y").Value = 0) Then
+                If (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE3x").Value) = 0) And (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE3y").Value) = 0) Then
                     tstGroove3 = ""
                     tstGroove7 = ""
                     tstGroove11 = ""
@@ -314,7 +314,7 @@ Partial Public Class frmStockRecords
                     tstGroove11 = s3GBCode.FixNull(RSET1.Fields("sGROOVE3z").Value).ToString
                 End If
 
-                If (IsDBNull(RSET1.Fields("sGROOVE4x").Value) OrElse RSET1.Fields("sGROOVE4x").Value = 0) And (IsDBNull(RSET1.Fields("sGROOVE4y").Value) OrElse RSET1.Fields("sGROOVE4y").Value = 0) Then
+                If (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE4x").Value) = 0) And (s3GBCode.FixNullDbl(RSET1.Fields("sGROOVE4y").Value) = 0) Then
                     tstGroove4 = ""
                     tstGroove8 = ""
                     tstGroove12 = ""

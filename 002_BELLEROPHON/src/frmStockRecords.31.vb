@@ -133,7 +133,6 @@ Partial Public Class frmStockRecords
         If e.Column.Name = "colRange" Then
             e.Column.OptionsColumn.AllowEdit = False
         End If
-        gvRanges.OptionsBehavior.Editable = True
     End Sub
     ''' <summary>
     ''' Only the filter and file tabs act; any other tab does nothing.

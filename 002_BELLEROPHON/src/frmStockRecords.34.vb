@@ -111,7 +111,6 @@ Partial Public Class frmStockRecords
 
     Private Sub gvColours_CellValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles gvColours.CellValueChanging
         If e.Column.Name = "colColour" Then e.Column.OptionsColumn.AllowEdit = False
-        gvColours.OptionsBehavior.Editable = True
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click

@@ -388,11 +388,7 @@ Partial Public Class frmStockRecordsBAK
 
                             mcm.Connection = myDad.myOleConnection
                             mcm.CommandText = sSQL
-                            Try
-                                dTot += mcm.ExecuteScalar
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            dTot += mcm.ExecuteScalar
                         End If
 
                         iParts += 1
@@ -407,11 +403,7 @@ Partial Public Class frmStockRecordsBAK
                             If rbWorst.Checked Then sSQL = "exec s3BOUGHTCOSTWORST " & (di.ToString)
                             bcm.Connection = myDad.myOleConnection
                             bcm.CommandText = sSQL
-                            Try
-                                dTot += bcm.ExecuteScalar
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            dTot += bcm.ExecuteScalar
                         End If
                     End If
                 Next

@@ -443,7 +443,7 @@ Partial Public Class frmStockRecordsNew
             myRangeName = Convert.ToString(myRow("Range"))
             myRangeID = 0
 
-            myRangeID = GetID("SYSID", "S3RANGES", "RRANGENAME = '" & Replace(Convert.ToString(myRow("Range")), "'", "''") & "'", myDad)
+            myRangeID = GetID("SYSID", "S3RANGES", "RRANGENAME = '" & Replace(myRangeName, "'", "''") & "'", myDad)
             Dim cmd As New OleDbCommand
             Dim rs As New ADODB.Recordset
             Dim myCmd As New OleDbCommand

@@ -191,10 +191,8 @@ Partial Public Class frmStockRecordsNew
                     cmComm2.ExecuteScalar()
                     rs.MoveNext()
                 End While
-                rs.Close()
-                Return True
             Catch err As Exception
-                If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+                rs.Close()
                 cMsgBoxOK("Ok", "Error in route copy", "Error", True, False)
                 ' This leaves through the default return, so an error yields False, the same as a
                 ' refusal.

@@ -103,13 +103,9 @@ Partial Public Class frmStockRecordsNew
             Else
                 criteria = criteria & " AND s3STOCKDESCRIPTION.sOURCODE LIKE '%" & rbBOMCompSearch2.EditValue.ToString.Replace("'", "''") & "%'"
             End If
+        End If
 
-            If Not updateSearch = "" Then
-                updateSearch &= " AND " & criteria
-            Else
-                updateSearch = criteria
-            End If
-        ElseIf Not criteria = "" Then
+        If Not criteria = "" Then
             If Not updateSearch = "" Then
                 updateSearch &= " AND " & criteria
             Else

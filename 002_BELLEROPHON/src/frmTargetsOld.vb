@@ -227,9 +227,7 @@ Public Class frmTargetsOld
     Private Sub btNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNew.Click
 
         Dim myTarget As Double
-        If tbTarget.Text = "" Then
-            myTarget = 0
-        ElseIf Not IsNumeric(tbTarget.Text) Then
+        If Not IsNumeric(tbTarget.Text) Then
             myTarget = 0
         Else
             myTarget = CDbl(tbTarget.Text)

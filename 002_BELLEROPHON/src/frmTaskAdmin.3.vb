@@ -335,13 +335,13 @@ Partial Public Class frmTaskAdmin
             ' Only a positive systaskassign links the alert to a task. Zero or negative values
             ' skip both the child and the parent lookups.
             If returnVal > 0 Then
-                Dim dChild As OleDb.OleDbDataReader = taskChildren(RS1("systaskassign").Value)
+                Dim dChild As OleDb.OleDbDataReader = taskChildren(returnVal)
                 If dChild.HasRows Then
                     Me.Controls.Add(btnViewChild)
                     btnViewChild.Text = "Child Tasks"
                 End If
                 dChild.Close()
-                Dim dParent As OleDb.OleDbDataReader = taskParent(RS1("systaskassign").Value)
+                Dim dParent As OleDb.OleDbDataReader = taskParent(returnVal)
                 If dParent.HasRows Then
                     Me.Controls.Add(btnViewParent)
                     btnViewParent.Text = "Parent Tasks"

@@ -459,11 +459,7 @@ Public Class frmUserNew
     End Sub
 
     Private Sub txtAUsername_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAUsername.KeyPress
-        If Not Char.IsLetter(e.KeyChar) And Not Char.IsDigit(e.KeyChar) Then
-            If Asc(e.KeyChar) <> 8 Then
-                e.Handled = True
-            End If
-        End If
+        If AllowLetterOrDigit(e.KeyChar) Then e.Handled = True
     End Sub
 
     Private Sub lviewUsers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lviewUsers.SelectedIndexChanged

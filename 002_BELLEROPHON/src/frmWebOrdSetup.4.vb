@@ -152,9 +152,6 @@ Partial Public Class frmWebOrdSetup
         If e.Column.Name = "colUser" Then
             e.Column.OptionsColumn.AllowEdit = False
         End If
-
-        gvWebUsers.OptionsBehavior.Editable = True
-
     End Sub
 
     Private Sub btnCopyAccess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopyAccess.Click

@@ -64,14 +64,11 @@ Partial Public Class frmWorktops
                 End Try
                 ' Light colours get black text and dark colours get white text. The cut-off is
                 ' brightness 0.25.
-                Try
-                    If Color.FromArgb(Val(myItem.SubItems(3).Text)).GetBrightness > 0.25 Then
-                        myCol.ForeColor = Color.Black
-                    Else
-                        myCol.ForeColor = Color.White
-                    End If
-                Catch ex As Exception
-                End Try
+                If myCol.BackColor.GetBrightness > 0.25 Then
+                    myCol.ForeColor = Color.Black
+                Else
+                    myCol.ForeColor = Color.White
+                End If
                 myCol.Name = myItem.SubItems(4).Text & myItem.SubItems(5).Text
                 myCol.Font = New Font(lvData.Font, FontStyle.Bold)
                 ' Entry format is "length :text SOorder     | item name". Later parsing depends on

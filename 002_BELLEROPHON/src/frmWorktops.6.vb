@@ -260,7 +260,6 @@ Partial Public Class frmWorktops
             my_CMD.Connection = myMain.myOleConnection
             my_CMD.ExecuteScalar()
         Catch ex As Exception
-            myErrPOMain = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Main Details.", "Error", False, False)
             Exit Sub
         End Try

@@ -247,7 +247,6 @@ Partial Public Class frmWorktops1
             myCommand.ExecuteScalar()
         Catch asd As Exception
             ' A header failure ends the save before any line is written.
-            isError = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Main Details.", "Error", False, False)
             Exit Sub
         End Try

@@ -34,7 +34,7 @@ Partial Public Class frmWorktops1
                         ' spaces trimmed and cut at the colour name that follows it. It is not
                         ' read from the list item.
                         myItemSYSID = Trim(Microsoft.VisualBasic.Mid$(myGlobalBox.Parent.Controls.Find("LL", True)(0).Text, 11, 20))
-                        myItemSYSID = Mid(myItemSYSID, 1, InStr(myItemSYSID & " ", " ") - 1)
+                        myItemSYSID = StripCodeAfterSpace(myItemSYSID)
                         cCommand = New OleDbCommand
                         cSQL = "DELETE FROM s3WORKOFFCUTS WHERE SYSID=?"
                         cCommand.Connection = myDad.myOleConnection

@@ -122,7 +122,6 @@ Public Class frmswitchuser : Inherits System.Windows.Forms.Form
                                 myDad.UserName = myOldUserName
                                 myDad.UserPass = myOldUserPass
                                 myDad.UserDeptID = oldUserDeptID
-                                GetUserPic(myDad)
                                 If cMsgBox("Ok", "More Info", "System records show the user name you just entered as being logged in elsewhere. If this is incorrect then ask your System Administrator to reset it.", "Multiple Login", False, False) = 2 Then
                                     cMsgBoxOK("Ok", "IP Address: " & cnstUserLogInIP & vbNewLine & "PC Name: " & cnstUserLoginPCName, "User Logged in on", False, False)
                                 End If

@@ -254,7 +254,7 @@ Public Class CrmJobs
         s.Boxes.Run(Sub() f.btnCustTasks.PerformClick())
         Dim v = Session.Find(Of frmViewTasks)(f.tcCustomers.SelectedTab)
         v.GridView1.FocusedRowHandle = 0
-        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.grdTasks.Controls(0), {EventArgs.Empty}))
+        s.Boxes.Run(Sub() Session.Invoke(v.grdTasks.Controls(0), "OnClick", EventArgs.Empty))
         s.Boxes.Run(Sub() v.SimpleButton1.PerformClick())
         Assert.Equal(1, v.GridView1.RowCount)
         Assert.Equal("Customer Tasks (1)", f.xtpTasks.Text)
