@@ -8,7 +8,7 @@ Partial Public Class myAnalysisMenu
         Me.Cursor = Cursors.WaitCursor
         ' Raised while the screen is rebuilt, so changes made here to the drop-downs (such as
         ' refilling cbWeekNos) are not taken as user changes. It is cleared at the end even when a
-        ' step fails, because the Catch below swallows every error.
+        ' step fails, because the Catch below handles every error.
         gbupdate = True
         Try
             '---- GET DATE TYPE
@@ -89,7 +89,7 @@ Partial Public Class myAnalysisMenu
                             Case DayOfWeek.Sunday : myD1 = myD1.AddDays(1)
                         End Select
 
-                        ' Today's date cancels out of this step, so dt ends up one day before
+                        ' Today's date cancels out of this step, so dt ends up on the Monday before
                         ' myD1. When 1 Jan is a Tuesday, that is Monday 31 Dec, and week 3 then
                         ' starts on 14 Jan.
                         If myD1.DayOfWeek <> DayOfWeek.Monday Then
@@ -99,7 +99,7 @@ Partial Public Class myAnalysisMenu
                             dt = Format(Now, "dd/MM/yyyy")
                             '--- GO BACK IN TO PREVIOUS MONDAY
                             j = DateDiff(DateInterval.Day, myD1, dt)
-                            j = j + 1
+                            j = j + Weekday(myD1, FirstDayOfWeek.Monday) - 1
                             dt = dt.AddDays(-j)
                         Else
                             dt = myD1
@@ -142,7 +142,7 @@ Partial Public Class myAnalysisMenu
                             dt = Format(Now, "dd/MM/yyyy")
                             '--- GO BACK IN TO PREVIOUS MONDAY
                             j = DateDiff(DateInterval.Day, myD1, dt)
-                            j = j + 1
+                            j = j + Weekday(myD1, FirstDayOfWeek.Monday) - 1
                             dt = dt.AddDays(-j)
                         Else
                             dt = myD1
@@ -192,7 +192,8 @@ Partial Public Class myAnalysisMenu
             Call UpdateSubTotals()
 
         Catch ex As Exception
-
+            ' Not while the designer ticks This Year, before myDad is set.
+            If myDad IsNot Nothing Then cMsgBoxOK("OK", ex.Message, "Error", True, True)
         End Try
         ' Reached even after a failure, so the flag and the wait cursor are always reset.
         gbupdate = False
@@ -238,12 +239,14 @@ Partial Public Class myAnalysisMenu
     ''' cbPeriodFrom and cbPeriodTo.
     ''' </summary>
     Public Sub formStart()
+        gbupdate = True
         Call CalcPeriodNo()
         Call getYears()
         Call getPeriods()
 
         Me.cbYear.Text = myPeriodYear
         Me.cbPeriodFrom.Text = myCurrentPeriod
+        gbupdate = False
         Call Me.UpdateViews()
 
     End Sub
