@@ -122,6 +122,8 @@ Partial Public Class myAnalysisMenu
     ''' is called.
     ''' </summary>
     Private Sub btPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPrint.Click
+        If m_PrintBitmap IsNot Nothing Then m_PrintBitmap.Dispose()
+        If m_PrintDocument IsNot Nothing Then m_PrintDocument.Dispose()
         m_PrintBitmap = GetFormImage()
         m_PrintDocument = New Printing.PrintDocument
         m_PrintDocument.DefaultPageSettings.Landscape = True
@@ -144,6 +146,8 @@ Partial Public Class myAnalysisMenu
         ' complete once _memDC has released its handle.
         _hDC.ReleaseHdc(_dc2)
         _memDC.ReleaseHdc(_dc1)
+        _memDC.Dispose()
+        _hDC.Dispose()
         Return _myImage
     End Function
 
