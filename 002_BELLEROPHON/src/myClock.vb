@@ -91,6 +91,7 @@ Public Class cHands
         Dim matRotation As New System.Drawing.Drawing2D.Matrix
         matRotation.RotateAt(deltaAngle, imgCenter)
         Path.Transform(matRotation)
+        matRotation.Dispose()
         Angle = newAngle
     End Sub
     Public Sub draw(ByVal imgDraw As Graphics)
@@ -103,6 +104,8 @@ Public Class cHands
     End Sub
     Public Sub draw2(ByVal imgDraw As Graphics)
         ' Markers use a 3-pixel pen regardless of filled.
-        imgDraw.DrawPath(New Pen(Color.MidnightBlue, 3), Path)
+        Using markerPen As New Pen(Color.MidnightBlue, 3)
+            imgDraw.DrawPath(markerPen, Path)
+        End Using
     End Sub
 End Class
