@@ -152,7 +152,9 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btBoxColl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBoxColl.Click
-
+        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+            Exit Sub
+        End If
         Dim newFrmBlank As New frmFOCOLL
         If Not bFOCOLL = True Then
             With newFrmBlank
