@@ -36,9 +36,8 @@ Public Class myGoodsInMenu
 
 
         If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) Then
-            Dim frm As New frmGoodsIn
-
             If Not bDelNotes Then
+                Dim frm As New frmGoodsIn
 
                 ' A form must stop being top-level before it can be added to a TabPage as a child
                 ' control.
@@ -71,9 +70,8 @@ Public Class myGoodsInMenu
     End Sub
     Private Sub btnExpectedDels_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExpectedDels.Click
         If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) Then
-            Dim frm As New frmExpectedDels
-
             If Not bExpectedDels Then
+                Dim frm As New frmExpectedDels
 
                 frm.TopLevel = False
                 frm.Dock = DockStyle.Fill
@@ -102,7 +100,8 @@ Public Class myGoodsInMenu
         ' Index 0 is the fixed "Goods In Main" page, so only the tabs opened later can be closed
         ' by double-clicking. Disposing the page also removes it from the tab control.
         If tcGoodsInMain.SelectedIndex > 0 Then
-
+            If tcGoodsInMain.SelectedTab.Text = "Delivery Notes" Then bDelNotes = False
+            If tcGoodsInMain.SelectedTab.Text = "Expected/Overdue Deliveries" Then bExpectedDels = False
             tcGoodsInMain.SelectedTab.Dispose()
         End If
     End Sub
