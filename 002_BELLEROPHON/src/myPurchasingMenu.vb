@@ -36,7 +36,8 @@ Public Class myPurchasingMenu
         aRs.Open(strQuery, myDad.myConnection, 1, -1, -1)
         ' Only the value "Y" bars the user. Only the first returned row is read, and any other
         ' ONSTOP value lets the user through.
-        If aRs.Fields("ONSTOP").Value = "Y" Then bBarred = True
+        If Not aRs.EOF AndAlso Not IsDBNull(aRs.Fields("ONSTOP").Value) AndAlso aRs.Fields("ONSTOP").Value = "Y" Then bBarred = True
+        aRs.Close()
         If bBarred = True Then
             s3GBCode.cMsgBoxOK("OK", "Your account is On Stop. Please contact your Line Manager for further details", "Error", False, False)
             Exit Sub
