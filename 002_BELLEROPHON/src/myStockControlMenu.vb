@@ -327,11 +327,11 @@ Public Class myStockControlMenu
                 Me.tcStockMain.TabPages.Add(myPage)
                 Me.tcStockMain.SelectedIndex = Me.tcStockMain.TabCount - 1
 
-            Else
-
-                SelectTabPage(Me.tcStockMain, "M.R.P.")
-
             End If
+
+        Else
+
+            SelectTabPage(Me.tcStockMain, "M.R.P.")
 
         End If
 
