@@ -80,11 +80,12 @@ Public Class mySysMenu
         ' When CanUserAccess returns False, this handler does nothing further.
         If CanUserAccess(myDad, Name, bbiStaff.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmStaffAndUser
+            Dim fr As frmStaffAndUser
             ' Each screen gets one tab per menu instance. The flag is set when the tab is built
             ' and nothing in this class sets it back to False, so later clicks only reselect the
             ' tab by its text.
             If bStaff = False Then
+                fr = New frmStaffAndUser
                 ' TopLevel must be False before the form is added to the tab page's Controls.
                 ' Windows Forms refuses to add a top-level form as a child control.
                 fr.TopLevel = False
@@ -152,8 +153,8 @@ Public Class mySysMenu
     Private Sub bbiUsers_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUsers.ItemClick
         If CanUserAccess(myDad, Name, bbiUsers.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmUserNew
             If bUser = False Then
+                Dim fr As New frmUserNew
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -182,8 +183,8 @@ Public Class mySysMenu
     Private Sub bbiSysAlerts_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSysAlerts.ItemClick
         If CanUserAccess(myDad, Name, bbiSysAlerts.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmSystemAlerts
             If bSysAlerts = False Then
+                Dim fr As New frmSystemAlerts
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -211,8 +212,8 @@ Public Class mySysMenu
     Private Sub bbiUserGroupSec_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUserGroupSec.ItemClick
         If CanUserAccess(myDad, Name, bbiUserGroupSec.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmUserSecurity
             If bUserSec = False Then
+                Dim fr As New frmUserSecurity
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -239,8 +240,8 @@ Public Class mySysMenu
     Private Sub bbiPurchManage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiPurchManage.ItemClick
         If CanUserAccess(myDad, Name, bbiPurchManage.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmPOManage
             If bPOManagement1 = False Then
+                Dim fr As New frmPOManage
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -268,8 +269,8 @@ Public Class mySysMenu
     Private Sub bbiRepStore_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiRepStore.ItemClick
         If CanUserAccess(myDad, Name, bbiRepStore.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmReportStore1
             If bReports = False Then
+                Dim fr As New frmReportStore1
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -297,10 +298,10 @@ Public Class mySysMenu
     Private Sub bbiLUMaint_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiLUMaint.ItemClick
         If CanUserAccess(myDad, Name, bbiLUMaint.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmLUMaint
 
 
             If bLUMaint = False Then
+                Dim fr As New frmLUMaint
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -332,11 +333,11 @@ Public Class mySysMenu
 
         If CanUserAccess(myDad, Name, bbiCRMTaskAdmin.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmNewTask
             ' bTMaint is shared with the Task Flow Chart button, and both build a tab titled "CRM
             ' Task Admin". Whichever button is clicked first decides which inner page is shown,
             ' and the other button then just reselects that tab.
             If bTMaint = False Then
+                Dim fr As New frmNewTask
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -381,8 +382,7 @@ Public Class mySysMenu
 
                 fr.splitPage(False)
 
-                ' SimpleButton7 is shown only to the user named exactly "devuser".
-                If myDad.UserName = "devuser" Then
+                If CanUserAccessNew(myDad, fr.Name, fr.SimpleButton7.Name, myDad.UserId.ToString, False) Then
                     fr.SimpleButton7.Visible = True
                 Else
                     fr.SimpleButton7.Visible = False
@@ -400,8 +400,8 @@ Public Class mySysMenu
     Private Sub bbiCRMEvents_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCRMEvents.ItemClick
         If CanUserAccess(myDad, Name, bbiCRMEvents.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmEvents
             If bCRMEvents = False Then
+                Dim fr As New frmEvents
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -431,8 +431,8 @@ Public Class mySysMenu
     Private Sub bbiCurr_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiCurr.ItemClick
         If CanUserAccess(myDad, Name, bbiCurr.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmCurrency
             If bCurr = False Then
+                Dim fr As New frmCurrency
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -494,11 +494,11 @@ Public Class mySysMenu
         Cursor.Current = Cursors.WaitCursor
         If CanUserAccess(myDad, Name, bbiCRMTaskFlowChart.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmNewTask
             ' This button shares bTMaint and the "CRM Task Admin" title with the Task Admin
             ' button. If that tab is already open, this click reselects it without switching to
             ' the flow chart page.
             If bTMaint = False Then
+                Dim fr As New frmNewTask
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -539,7 +539,7 @@ Public Class mySysMenu
                 End If
                 rstJRoles.Close()
                 fr.splitPage(False)
-                If myDad.UserName = "devuser" Then
+                If CanUserAccessNew(myDad, fr.Name, fr.SimpleButton7.Name, myDad.UserId.ToString, False) Then
                     fr.SimpleButton7.Visible = True
                 Else
                     fr.SimpleButton7.Visible = False
@@ -637,8 +637,8 @@ Public Class mySysMenu
     Private Sub bbiDivisions_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiDivisions.ItemClick
         If CanUserAccess(myDad, Name, bbiDivisions.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmCustTypes
             If bDiv = False Then
+                Dim fr As New frmCustTypes
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -664,8 +664,8 @@ Public Class mySysMenu
     Private Sub bbiSalesOutlets_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSalesOutlets.ItemClick
         If CanUserAccess(myDad, Name, bbiSalesOutlets.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmSalesOutlets
             If bOutlet = False Then
+                Dim fr As New frmSalesOutlets
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -691,8 +691,8 @@ Public Class mySysMenu
     Private Sub bbiSQLTool_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiSQLTool.ItemClick
         If CanUserAccess(myDad, Name, bbiSQLTool.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmSQLTool
             If bSQLTool = False Then
+                Dim fr As New frmSQLTool
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -719,8 +719,8 @@ Public Class mySysMenu
         ' This is the only CanUserAccess call in this menu that passes True as the last argument.
         If CanUserAccess(myDad, Name, bbiSalesOrdMaint.Name, myDad.UserId.ToString, True) = True Then
 
-            Dim fr As New frmSalesOrdsMaint
             If bSOMaint = False Then
+                Dim fr As New frmSalesOrdsMaint
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -746,8 +746,8 @@ Public Class mySysMenu
     Private Sub bbiUserInScreens_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUserInScreens.ItemClick
         If CanUserAccess(myDad, Name, bbiUserInScreens.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmUserInScreens
             If bUsersInScreens = False Then
+                Dim fr As New frmUserInScreens
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
@@ -776,8 +776,8 @@ Public Class mySysMenu
         If cnstPDAAccess = True Then
             If CanUserAccess(myDad, Name, bbiPDASetup.Name, myDad.UserId.ToString, False) = True Then
 
-                Dim fr As New frmPDASetup
                 If bPDA = False Then
+                    Dim fr As New frmPDASetup
                     fr.TopLevel = False
                     fr.Dock = DockStyle.Fill
                     fr.Visible = True
@@ -808,8 +808,8 @@ Public Class mySysMenu
         If cnstWEBAccess = True Then
             If CanUserAccess(myDad, Name, bbiWebSetup.Name, myDad.UserId.ToString, False) = True Then
 
-                Dim fr As New frmWebOrdSetup
                 If bWEB = False Then
+                    Dim fr As New frmWebOrdSetup
                     fr.TopLevel = False
                     fr.Dock = DockStyle.Fill
                     fr.Visible = True
@@ -839,8 +839,8 @@ Public Class mySysMenu
 
         If CanUserAccess(myDad, Name, bbiSysModules.Name, myDad.UserId.ToString, False) = True Then
 
-            Dim fr As New frmSystemModules
             If bSysMods = False Then
+                Dim fr As New frmSystemModules
                 fr.TopLevel = False
                 fr.Dock = DockStyle.Fill
                 fr.Visible = True
