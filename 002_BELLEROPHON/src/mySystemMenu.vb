@@ -303,7 +303,7 @@ Public Class mySystemMenu
                 rsTmp.Close()
 
                 f.splitPage(False)
-                If myDad.UserName = "jsmith" Then
+                If CanUserAccessNew(myDad, f.Name, f.SimpleButton7.Name, myDad.UserId.ToString, False) Then
                     f.SimpleButton7.Visible = True
                 Else
                     f.SimpleButton7.Visible = False
