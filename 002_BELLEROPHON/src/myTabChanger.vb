@@ -57,7 +57,14 @@ Public Class myTabChanger
 
     Private WithEvents mBut As Button
     Public Sub SetButtons()
+        Dim oldButs(Me.pButtons.Controls.Count - 1) As Control
+        Me.pButtons.Controls.CopyTo(oldButs, 0)
         Me.pButtons.Controls.Clear()
+        For Each oldBut As Control In oldButs
+            Dim oldFont As Font = oldBut.Font
+            oldBut.Dispose()
+            oldFont.Dispose()
+        Next
 
         ' Buttons are added from last page to first because the most recently added docked control
         ' is placed leftmost, so buttons read left to right in page order.
