@@ -79,6 +79,13 @@ Public Class myUserMenu
         ' Index 0 is the fixed "User Main" page, so only tabs opened from the button bar close on
         ' double-click. Disposing the selected page also removes it from the tab control.
         If tcUserMenu.SelectedIndex > 0 Then
+            If tcUserMenu.SelectedTab.Text = "My Internet" Then bMyWeb = False
+            If tcUserMenu.SelectedTab.Text = "My Interaction" Then bMyInteract = False
+            If tcUserMenu.SelectedTab.Text = "My Alerts" Then bMyAlerts = False
+            If tcUserMenu.SelectedTab.Text = "Help Me" Then bMyHelp = False
+            If tcUserMenu.SelectedTab.Text = "My Shortcuts" Then bMyShorts = False
+            If tcUserMenu.SelectedTab.Text = "My System Alerts" Then bSysAlerts = False
+            If tcUserMenu.SelectedTab.Text = "My CRM Alerts" Then bCRMAlerts = False
             tcUserMenu.SelectedTab.Dispose()
         End If
     End Sub
@@ -101,7 +108,7 @@ Public Class myUserMenu
             mForm.WebBrowser1.GoHome()
             mForm.myDad = Me.myDad
             mForm.MainForm = Me
-            bMyCust = True
+            bMyWeb = True
             Dim t_PlainTextPage As New TabPage
             t_PlainTextPage.Controls.Add(mForm)
             t_PlainTextPage.ToolTipText = "Double click to close"
@@ -109,6 +116,8 @@ Public Class myUserMenu
             t_PlainTextPage.ImageIndex = 4
             tcUserMenu.TabPages.Add(t_PlainTextPage)
             tcUserMenu.SelectedIndex = tcUserMenu.TabCount - 1
+        Else
+            SelectTabPage(tcUserMenu, "My Internet")
         End If
     End Sub
 
