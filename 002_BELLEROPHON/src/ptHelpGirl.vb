@@ -98,6 +98,11 @@ Public Class ptHelpGirl
         tBlink.Start()
     End Sub
 
+    Private Sub ptHelpGirl_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler synth.VisemeReached, AddressOf Me.VisemeReached
+        synth.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Builds SSML from plain text. A word ends at a space and keeps it; a word equal to its own
     ''' upper case, digits and punctuation included, is wrapped in emphasis. Text after the last
@@ -106,7 +111,7 @@ Public Class ptHelpGirl
     Function MarkUp(ByVal str As String) As String
         Dim Words As String
 
-        Words = "<ssml:speak version=""1.0"" xmlns:ssml=""http://www.w3.org/2001/10/synthesis"" xml:lang=""en-UK"">" & _
+        Words = "<ssml:speak version=""1.0"" xmlns:ssml=""http://www.w3.org/2001/10/synthesis"" xml:lang=""en-GB"">" & _
                 " <ssml:p>"
         Dim SingleWord As Integer = 1
         Dim aWord As String = ""
@@ -119,15 +124,15 @@ Public Class ptHelpGirl
             aWord += Mid(str, SingleWord, 1)
             If Mid(str, SingleWord, 1) = " " Then
                 If aWord = UCase(aWord) Then
-                    Words += "<ssml:emphasis>" & aWord & "</ssml:emphasis>"
+                    Words += "<ssml:emphasis>" & System.Security.SecurityElement.Escape(aWord) & "</ssml:emphasis>"
                 Else
-                    Words += aWord
+                    Words += System.Security.SecurityElement.Escape(aWord)
                 End If
                 aWord = ""
             End If
             SingleWord += 1
         End While
-        Words += aWord
+        Words += System.Security.SecurityElement.Escape(aWord)
         Words += "</ssml:prosody>"
         Words += "</ssml:p></ssml:speak>"
         Return Words

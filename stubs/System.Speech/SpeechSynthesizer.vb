@@ -3,6 +3,7 @@
 Namespace System.Speech.Synthesis
 
     Public Class SpeechSynthesizer
+        Implements IDisposable
 
         Public Event VisemeReached As EventHandler(Of VisemeReachedEventArgs)
 
@@ -10,6 +11,9 @@ Namespace System.Speech.Synthesis
         End Sub
 
         Public Sub SpeakAsyncCancelAll()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
