@@ -248,6 +248,8 @@ Partial Module s3GBCode
                 rs.MoveNext()
             Loop
         Catch ex As Exception
+        Finally
+            If (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
         End Try
 
         ReDim ObjArray(cboTmp.Items.Count - 1)
