@@ -80,6 +80,7 @@ Partial Module s3GBCode
                                 If blnIsRV = True Then
                                     myRsBOM.MoveFirst()
                                     While Not myRsBOM.EOF
+                                        iNewQty = 0 : iCurr = 0 : iAlloc = 0 : iOnOrder = 0 : iNewCurrent = 0 : iNewOrdOnHand = 0 : iNewAlloc = 0 : sPONo = ""
                                         rsUpdate.Open("SELECT * FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & myRsBOM.Fields("bSTOCKID").Value.ToString & " AND sRANGEID=" & myRs.Fields("sRANGE").Value.ToString)
                                         If Not rsUpdate.EOF Then
                                             rsUpdate.MoveFirst()
@@ -470,7 +471,7 @@ Partial Module s3GBCode
                 docID = GetNewSeed(myDad)
                 campName = GetText("SCAMPAIGNNAME", "AGCAMPAIGNS", "SYSCAMPAIGNID = " & campaignID, myDad)
 
-                Dim strPath As String = cnstFILEPATH & "TempEmailReport.jpeg"
+                Dim strPath As String = cnstFILEPATH & sRepName & ".jpeg"
                 Dim strParts() As String = strPath.Split("\")
                 strPath = strParts.GetValue(strParts.GetLength(0) - 1)
 
@@ -487,14 +488,18 @@ Partial Module s3GBCode
                 myCmd.CommandText = sSQLDoc
                 Try
                     myCmd.ExecuteScalar()
-                    PutFileIntoDB("rDocument", "agDOCUMENTSTORE", "SYSDOCUMENTSTOREID = " & docID, cnstFILEPATH & "TempEmailReport.jpeg", myDad)
+                    PutFileIntoDB("rDocument", "agDOCUMENTSTORE", "SYSDOCUMENTSTOREID = " & docID, cnstFILEPATH & sRepName & ".jpeg", myDad)
                 Catch ex As Exception
+                    cMsgBoxOK("OK", "There was an error storing the campaign document.", "Error", False, False)
                 End Try
 
             End If
 
         Catch ex2 As Exception
             cMsgBoxOK("OK", "There was an error sending the report email.", "Error", False, False)
+        Finally
+            objMsg.Dispose()
+            If TypeOf objMail Is IDisposable Then CType(objMail, IDisposable).Dispose()
         End Try
     End Sub
 
