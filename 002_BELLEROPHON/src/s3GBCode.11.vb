@@ -35,6 +35,8 @@ Partial Module s3GBCode
 
                 If iCount < 10 Then
                     Call PutFileIntoDBTry10Times(myField, myTable, myWhere, myFilename, myMain, iCount)
+                Else
+                    Call cMsgBoxOK("Ok", "Unable to Put the File.", "Error", False, False)
                 End If
 
             End Try
@@ -44,6 +46,9 @@ Partial Module s3GBCode
         End If
 
         myRs.Close()
+        If myStream.State = ObjectStateEnum.adStateOpen Then
+            myStream.Close()
+        End If
         myStream = Nothing
 
     End Sub
@@ -311,7 +316,7 @@ Partial Module s3GBCode
 
                         If Not bNullDate Then
                             Try
-                                Call UpdateData("s3ORDERINFO", "sACTDATE", "'" & Format(CDate(GetText("sACTDATE", "s3ORDERINFO", "sORDERID=" & myMainOrd, myMain)), "MM/dd/yyyy") & "'", "sORDERID=" & myRs("SYSID").Value.ToString(), myMain)
+                                Call UpdateData("s3ORDERINFO", "sACTDATE", "'" & Format(CDate(GetText("sACTDATE", "s3ORDERINFO", "sORDERID=" & myMainOrd, myMain)), cnstDTBINFORMAT) & "'", "sORDERID=" & myRs("SYSID").Value.ToString(), myMain)
                             Catch myErr
                                 Call UpdateData("s3ORDERINFO", "sACTDATE", "NULL", "sORDERID=" & myRs("SYSID").Value.ToString(), myMain)
                             End Try
@@ -339,7 +344,11 @@ Partial Module s3GBCode
             myRs.Close()
 
         Catch myErr
-
+            cMsgBoxOK("Ok", "Error Changing the Linked Internal Orders.", "Error", False, False)
+        Finally
+            If myRs IsNot Nothing AndAlso myRs.State = ObjectStateEnum.adStateOpen Then
+                myRs.Close()
+            End If
         End Try
 
     End Sub
@@ -384,15 +393,10 @@ Partial Module s3GBCode
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
             Dim returnVal As Integer = -1
 
-            If Val(CType(x, ListViewItem).SubItems(col).Text) < 1 Then
+            If Not (IsNumeric(CType(x, ListViewItem).SubItems(col).Text) AndAlso IsNumeric(CType(y, ListViewItem).SubItems(col).Text)) Then
                 returnVal = String.Compare(CType(x, ListViewItem).SubItems(col).Text, CType(y, ListViewItem).SubItems(col).Text)
             Else
-                If Val(CType(x, ListViewItem).SubItems(col).Text) > Val(CType(y, ListViewItem).SubItems(col).Text) Then
-                    returnVal = 1
-                Else
-
-                    returnVal = -1
-                End If
+                returnVal = CDbl(CType(x, ListViewItem).SubItems(col).Text).CompareTo(CDbl(CType(y, ListViewItem).SubItems(col).Text))
             End If
             If order = SortOrder.Descending Then
                 returnVal *= -1
