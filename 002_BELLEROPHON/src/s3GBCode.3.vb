@@ -93,6 +93,7 @@ Partial Module s3GBCode
         frmMyMsgBox.aButton2 = StringTrans(vaButton2)
         frmMyMsgBox.ShowDialog()
         cMsgBoxBig = frmMyMsgBox.ReturnValue
+        frmMyMsgBox.Dispose()
 
 
     End Function
@@ -339,7 +340,7 @@ Partial Module s3GBCode
         Dim myRet As New ADODB.Recordset
         myRet.Open(mySQL, myCon, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
         Try
-            myRet.MoveFirst()
+            If Not myRet.EOF Then myRet.MoveFirst()
             Do Until myRet.EOF
                 Dim myRow As New System.Windows.Forms.ListViewItem(myRet.Fields(0).Value.ToString)
                 myRow.Checked = bchecked
@@ -359,7 +360,8 @@ Partial Module s3GBCode
             myDialog.ShowInTaskbar = False
             myDialog.ShowDialog()
         Catch ex As Exception
-
+            myDialog.lvPicker.Items.Clear()
+            cMsgBoxOK("Ok", "Error Showing the Lookup Information.", "Grid Error", False, False)
         End Try
         myRet.Close()
         DbPicker = myDialog.lvPicker
@@ -528,7 +530,7 @@ Partial Module s3GBCode
         Dim myRet As New ADODB.Recordset
         myRet.Open(mySQL, myCon, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
         Try
-            myRet.MoveFirst()
+            If Not myRet.EOF Then myRet.MoveFirst()
             Do Until myRet.EOF
                 Dim myRow As New System.Windows.Forms.ListViewItem(myRet.Fields(0).Value.ToString)
                 myRow.Checked = bchecked
@@ -548,7 +550,8 @@ Partial Module s3GBCode
             myDialog.ShowInTaskbar = False
             myDialog.ShowDialog()
         Catch ex As Exception
-
+            myDialog.lvPicker.Items.Clear()
+            cMsgBoxOK("Ok", "Error Showing the Lookup Information.", "Grid Error", False, False)
         End Try
         myRet.Close()
         DbPickerNoTick = myDialog.lvPicker
