@@ -24,7 +24,9 @@ Partial Module s3GBCode
                 End With
                 mySTRM = Nothing
                 fs = New FileStream(cnstFILEPATH & "s3WALLPAPER.jpg", FileMode.Open, FileAccess.Read)
-                GetUserPicture = Drawing.Image.FromStream(fs)
+                Using img As Image = Drawing.Image.FromStream(fs)
+                    GetUserPicture = New Drawing.Bitmap(img)
+                End Using
                 fs.Close()
             End If
         End If
@@ -325,6 +327,8 @@ Partial Module s3GBCode
             mySmtpClient.Send(myMM)
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error sending Email.", "Error", False, False)
+        Finally
+            If Not myAttachment Is Nothing Then myAttachment.Dispose()
         End Try
     End Sub
     Sub SendEmailWithFiles(ByVal myEmailFrom As String, ByVal myEmailTo As String, ByVal mySubject As String, ByVal myMessage As String, ByVal myHTMLFormat As Boolean, Optional ByVal myList As ListBox = Nothing, Optional ByVal myBCC As String = "")
@@ -350,8 +354,12 @@ Partial Module s3GBCode
                     Try
                         Dim Att As System.Net.Mail.Attachment
                         For myCount = 0 To CShort(myList.Items.Count - 1)
-                            Att = New System.Net.Mail.Attachment(myList.Items(myCount))
-                            .Attachments.Add(Att)
+                            Try
+                                Att = New System.Net.Mail.Attachment(myList.Items(myCount))
+                                .Attachments.Add(Att)
+                            Catch ex As Exception
+                                'Skip this file and carry on with the rest.
+                            End Try
                         Next
                     Catch ex As Exception
                         'Just ignore an missed files.
@@ -363,6 +371,8 @@ Partial Module s3GBCode
             mySmtpClient.Send(myMM)
         Catch ex As Exception
             cMsgBoxOK("Ok", "Error sending Email.", "Error", False, False)
+        Finally
+            myMM.Dispose()
         End Try
     End Sub
     Function RecordCount(ByRef myDad As frmBellerophon, ByVal myTable As String) As Integer
