@@ -26,6 +26,13 @@ Module s3GBCode
                 myRS = New ADODB.Recordset
                 myRS.ActiveConnection = myMain.myConnection
                 myRS.Open(mySQL)
+                If myRS.EOF Then
+                    myRS.Close()
+                    myLVItem = New ListViewItem(STOCKID.ToString)
+                    myLVItem.SubItems.Add(myID)
+                    myList.Items.Add(myLVItem)
+                    Return myList
+                End If
                 ChildID = FixNullInt(myRS.Fields("bCHILD").Value)
                 If myID = 0 Then myID = FixNullInt(myRS.Fields("SYSID").Value)
                 myRS.Close()
@@ -79,6 +86,7 @@ Module s3GBCode
             End If
             Return myList
         Catch ex As Exception
+            Throw
 
         End Try
     End Function
@@ -98,7 +106,7 @@ Module s3GBCode
         Dim myRS As New ADODB.Recordset
         Dim i As Integer
         Dim pdate As Date
-        pdate = CDate(Format(Now, "dd/MM/yyyy"))
+        pdate = Now.Date
         Dim periodno As Short = 0
         Dim mySQL As String = "SELECT * FROM s3ACCOUNTPERIODS"
         myRS.Open(mySQL, myMain.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
@@ -114,6 +122,9 @@ Module s3GBCode
                 Next
             End If
         Catch ex As Exception
+            Throw
+        Finally
+            myRS.Close()
 
         End Try
 
@@ -198,7 +209,7 @@ Module s3GBCode
         CheckBoldQuery = "SELECT * FROM AGSTOCKLABEL WHERE BBARCODE <> 'TRUE' AND SYSLABELTABLES = " & labelID
         myCMD.CommandText = CheckBoldQuery
         Dim myDR As OleDbDataReader = myCMD.ExecuteReader
-        Dim myFont As Font = New Font(New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte)), FontStyle.Bold)
+        Dim myFont As Font = New Font("Tahoma", 15.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
         Dim mySQL As String = ""
         Dim fieldlistTAB As String = ""
         Dim fieldlistStructure As String = ""
@@ -210,6 +221,7 @@ Module s3GBCode
         Dim myItalic As Boolean
         Dim myUnderline As Boolean
         Dim k As Integer = 0
+        Try
         Do While myDR.Read
             myStyle = FontStyle.Regular
             myBOld = FixNullBool(myDR.Item("bBold"))
@@ -267,14 +279,18 @@ Module s3GBCode
                 labelArr(k, 8) = CStr(myDR.Item("sBCFormulaID"))
                 labelArr(k, 9) = CStr(myDR.Item("iTextSize"))
                 labelArr(k, 10) = CStr(myDR.Item("sFont"))
+                labelArr(k, 11) = CStr(CInt(myStyle))
                 k += 1
             Else
-                myFont = New Font(New Font(myDR.Item("sFont").ToString, CType(myDR.Item("iTextSize"), Single), myStyle, GraphicsUnit.Point, CType(0, Byte)), myStyle)
+                myFont.Dispose()
+                myFont = New Font(myDR.Item("sFont").ToString, CType(myDR.Item("iTextSize"), Single), myStyle, GraphicsUnit.Point, CType(0, Byte))
                 grfx.DrawString(myDR.Item("sTabName").ToString, myFont, Brushes.Black, CInt(myDR.Item("iXPos")), CInt(myDR.Item("iYPos")))
             End If
 
         Loop
-        myDR.Close()
+        Finally
+            myDR.Close()
+        End Try
         If fieldlistStructure <> "" Then
             fieldlistStructure = fieldlistStructure.Substring(0, fieldlistStructure.Length() - 1)
             mySQL = "SELECT " & fieldlistStructure
@@ -333,6 +349,8 @@ Module s3GBCode
                 For i = 0 To myDR.FieldCount - 1
                     gg = New System.Windows.Forms.Label
                     Dim sizeText As Integer = 0
+                    Dim fontName As String = "Tahoma"
+                    Dim fieldStyle As FontStyle = FontStyle.Regular
                     gg.BackColor = Color.Transparent
                     gg.Text = FixNull(myDR.Item(i))
                     For j = 0 To labelArr.GetUpperBound(0)
@@ -340,13 +358,16 @@ Module s3GBCode
                             qXpos = labelArr(j, 5)
                             qYpos = labelArr(j, 4)
                             sizeText = labelArr(j, 9)
+                            If labelArr(j, 10) <> "" Then fontName = labelArr(j, 10)
+                            fieldStyle = CType(CInt(labelArr(j, 11)), FontStyle)
                             Exit For
                         End If
                     Next
                     If sizeText = 0 Then
                         sizeText = 10
                     End If
-                    myFont = New Font("Tahoma", sizeText, myStyle, GraphicsUnit.Point, CType(0, Byte), False)
+                    myFont.Dispose()
+                    myFont = New Font(fontName, sizeText, fieldStyle, GraphicsUnit.Point, CType(0, Byte), False)
                     grfx.DrawString(gg.Text, myFont, Brushes.Black, qXpos, qYpos)
                 Next i
 
@@ -361,8 +382,10 @@ Module s3GBCode
         While myDR.Read()
             bmpBarCode = getBarCode(CInt(myDR.Item("sBCFormulaID")), myDAD, dtParams)
             grfx.DrawImage(bmpBarCode, CInt(myDR.Item("iXPos")), CInt(myDR.Item("iYPos")))
+            bmpBarCode.Dispose()
         End While
         myDR.Close()
+        myFont.Dispose()
     End Sub
 
 End Module
