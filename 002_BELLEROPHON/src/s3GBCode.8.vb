@@ -27,6 +27,7 @@ Partial Module s3GBCode
         Dim mySQL As String = "SELECT     agSTOCKLABELBARCODE.* FROM agSTOCKLABELBARCODE WHERE SYSSTOCKLABELBARCODE = " & fieldID
         Dim myCommand As OleDb.OleDbCommand = New OleDb.OleDbCommand(mySQL, myDad.myOleConnection)
         Dim mySQLReader As OleDb.OleDbDataReader = myCommand.ExecuteReader()
+        Try
         Do While mySQLReader.Read()
             myLabelName = GetText("sLABELNAME", "AGLABELTABLES", "SYSLABELTABLES = " & mySQLReader.Item("SYSLABELTABLES"), myDad)
             mySQLval = ""
@@ -104,6 +105,7 @@ Partial Module s3GBCode
                     myVal = myVal & myLabelReader.Item(j)
                 Next
             Loop
+            myLabelReader.Close()
             obj.DataToEncode = myVal
             If FixNullBool(mySQLReader.Item("bShowValue")) = True Then
                 obj.ShowText = True
@@ -112,7 +114,9 @@ Partial Module s3GBCode
             End If
             getBarCode = obj.Picture
         Loop
-        mySQLReader.Close()
+        Finally
+            mySQLReader.Close()
+        End Try
     End Function
 
 
@@ -299,6 +303,7 @@ Partial Module s3GBCode
             cMsgBoxOK("Ok", "Nowhere to Put the File.", "Error", False, False)
         End If
         myRecordset.Close()
+        If myStream.State = ADODB.ObjectStateEnum.adStateOpen Then myStream.Close()
         myStream = Nothing
 
     End Sub
@@ -393,6 +398,8 @@ Partial Module s3GBCode
             Dim rb As New Bitmap(myX, myY)
             Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(rb)
             g.DrawImage(bmp, 0, 0, rb.Width + 1, rb.Height + 1)
+            g.Dispose()
+            bmp.Dispose()
             Return rb
         Catch ex As Exception
             Return Nothing
