@@ -96,6 +96,8 @@ Partial Module s3GBCode
             Catch ex As Exception
                 cMsgBoxOK("Ok", "Error Showing Help.", "Help Error", False, False)
 
+            Finally
+                If rsTmp.State = ObjectStateEnum.adStateOpen Then rsTmp.Close()
             End Try
         End If
     End Sub
@@ -233,11 +235,11 @@ Partial Module s3GBCode
     End Function
 
     ''' <summary>
-    ''' Adds a row whose count is one more than the iCOUNT of the row with the lowest
-    ''' SYSTRANSACTION. An empty table gives a count of 1.
+    ''' Adds a row whose count is one more than the highest iCOUNT in the table. An empty table
+    ''' gives a count of 1.
     ''' </summary>
     Private Sub IncrementTransaction(ByVal myMain As frmBellerophon)
-        Dim strSQL As String = "SELECT TOP 1 iCOUNT FROM agTRANSACTION ORDER BY SYSTRANSACTION ASC"
+        Dim strSQL As String = "SELECT TOP 1 iCOUNT FROM agTRANSACTION ORDER BY iCOUNT DESC"
         Dim oCmd As OleDbCommand
         Dim objTranCount As Object
         oCmd = New OleDbCommand
@@ -299,6 +301,8 @@ Partial Module s3GBCode
             End Select
 
         End While
+        XReader.Close()
+        TheResponse.Close()
 
 
         Return Locations
