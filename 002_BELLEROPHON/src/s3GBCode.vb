@@ -171,8 +171,12 @@ Partial Module s3GBCode
 
         End If
 
-        frmMsgBoxNew.ShowDialog()
-        Return frmMsgBoxNew.ReturnValue
+        Try
+            frmMsgBoxNew.ShowDialog()
+            Return frmMsgBoxNew.ReturnValue
+        Finally
+            frmMsgBoxNew.Dispose()
+        End Try
 
     End Function
     ''' <summary>
@@ -315,6 +319,17 @@ Partial Module s3GBCode
         Catch ex As Exception
 
         End Try
+        Try
+            myConn.myOleConnection.Close()
+        Catch ex As Exception
+
+        End Try
+        Try
+            myConn.myConnection.Close()
+        Catch ex As Exception
+
+        End Try
+        myConn.Dispose()
 
     End Sub
 #Region "grad fill"
@@ -338,6 +353,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, TabPage).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, TabPage).BackgroundImage = bmp
         ' Stretch scales the stored bitmap to the control's current size, so a resize does not
@@ -359,6 +377,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, TabControl).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, TabControl).BackgroundImage = bmp
         CType(myOb, TabControl).BackgroundImageLayout = ImageLayout.Stretch
@@ -378,6 +399,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, Panel).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, Panel).BackgroundImage = bmp
         CType(myOb, Panel).BackgroundImageLayout = ImageLayout.Stretch
@@ -397,6 +421,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, Splitter).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, Splitter).BackgroundImage = bmp
         CType(myOb, Splitter).BackgroundImageLayout = ImageLayout.Stretch
@@ -416,6 +443,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, PictureBox).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, PictureBox).BackgroundImage = bmp
         CType(myOb, PictureBox).BackgroundImageLayout = ImageLayout.Stretch
@@ -440,6 +470,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, Form).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, Form).BackgroundImage = bmp
         CType(myOb, Form).BackgroundImageLayout = ImageLayout.Stretch
@@ -460,6 +493,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, SplitContainer).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, SplitContainer).BackgroundImage = bmp
         CType(myOb, SplitContainer).BackgroundImageLayout = ImageLayout.Stretch
@@ -482,6 +518,9 @@ Partial Module s3GBCode
         penBorder = New Pen(Color.Blue, 3)
         'Fill the background with a gradient
         g.FillRectangle(brushGrad, CType(myOb, SplitterPanel).ClientRectangle)
+        g.Dispose()
+        brushGrad.Dispose()
+        penBorder.Dispose()
         'Set the resultant bitmap as the background image 
         CType(myOb, SplitterPanel).BackgroundImage = bmp
         CType(myOb, SplitterPanel).BackgroundImageLayout = ImageLayout.Stretch
