@@ -94,6 +94,7 @@ Module s3Imports
                             Do
                                 If myPlanitText = "" Then
                                     myPlanitReadLine = f1.ReadLine()
+                                    If myPlanitReadLine Is Nothing Then Exit Do
                                     ' A line that does not start with "{", "\" or "}" is taken
                                     ' from its first character, because position 0 makes
                                     ' ReadNextLine copy from 1. Otherwise the text after the
@@ -243,7 +244,7 @@ Module s3Imports
                                     End If
                                     myPlanitItemPos = Len(myPlanitReadLine)
                                 End If
-                            Loop While myPlanitItemPos < Len(myPlanitReadLine)
+                            Loop While myPlanitItemPos < Len(Trim(myPlanitReadLine))
                         End If
                     End If
                 Loop Until f2.Peek() < 0 Or myFinished2
