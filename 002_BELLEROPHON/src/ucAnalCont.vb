@@ -67,6 +67,7 @@ Public Class ucAnalCont
                 ' If no period row matches, the current local time is returned instead of a period
                 ' date.
                 getDate = System.DateTime.Now
+                rs.Close()
             End If
         End If
     End Function
@@ -166,7 +167,7 @@ Public Class ucAnalCont
                 End If
 
 
-                If reader.Item("incLastYear") = True Then
+                If FixNullBool(reader.Item("incLastYear")) = True Then
                     containsLY = True
                     datacolumn = New System.Data.DataColumn
                     datacolumn.ColumnName = reader.Item("ColTitle") & "LY"
@@ -187,10 +188,13 @@ Public Class ucAnalCont
                     End If
                 End If
             Loop
+            reader.Close()
 
             insertValues(divisionName, myTable, count)
         Catch ex As Exception
             cMsgBoxOK("OK", ex.ToString, "Error populating table columns", True, True)
+        Finally
+            reader.Close()
         End Try
     End Sub
     Sub insertValues(ByVal divisionName As String, ByVal myValues As DataTable, ByVal colCount As Integer)
@@ -226,7 +230,7 @@ Public Class ucAnalCont
             recordset.MoveFirst()
             groupName = recordset.Fields("groupid").Value
             groupFilterValue = recordset.Fields("groupfilter").Value
-            strGroup = groupFilterValue.Split(",")
+            strGroup = groupFilterValue.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
         End If
         Select Case groupName
             Case "Customer Type"
@@ -256,8 +260,8 @@ Public Class ucAnalCont
         cmdSQL.Parameters.AddWithValue("@associate", groupName)
         If repType = "Output" Then
             ' Output reports filter on the actual date instead of the order date. If no SQL row
-            ' exists, ExecuteScalar returns Nothing, and this line throws outside the Try.
-            runAdHocSQL = cmdSQL.ExecuteScalar.ToString.Replace("s3ORDERS.ORDDATE", "s3ORDERINFO.sACTDATE")
+            ' exists, ExecuteScalar returns Nothing, which becomes an empty string.
+            runAdHocSQL = FixNull(cmdSQL.ExecuteScalar).Replace("s3ORDERS.ORDDATE", "s3ORDERINFO.sACTDATE")
         Else
             runAdHocSQL = FixNull(cmdSQL.ExecuteScalar)
         End If
@@ -283,6 +287,7 @@ Public Class ucAnalCont
         myDad.myConnection.CommandTimeout = 120
         Dim cmd2 As New OleDb.OleDbCommand(sql, myDad.myOleConnection)
         cmd2.CommandType = CommandType.Text
+        cmd2.CommandTimeout = 120
         Dim reader2 As OleDb.OleDbDataReader
         reader2 = cmd2.ExecuteReader
         Try
@@ -333,6 +338,8 @@ Public Class ucAnalCont
 
         Catch ex As Exception
             cMsgBoxOK("OK", ex.ToString, "Error populating table values", True, True)
+        Finally
+            reader2.Close()
         End Try
         GridControl1.DataSource = myValues
         ' Starts at 1 so the label column keeps its default format.
@@ -354,9 +361,9 @@ Public Class ucAnalCont
 
         If hasLY = False Then
             For count = 0 To GridView1.Columns.Count - 1
-                ' Tests the grid column Name, not FieldName. A current-year column whose title
-                ' itself ends in "LY" is hidden as well.
-                If GridView1.Columns(count).Name.EndsWith("LY") Then
+                ' Tests the grid column Name, not FieldName. Only numeric LY columns are hidden,
+                ' so a current-year column whose title ends in "LY" stays visible.
+                If GridView1.Columns(count).Name.EndsWith("LY") AndAlso GridView1.Columns(count).ColumnType Is GetType(Double) Then
                     GridView1.Columns(count).Visible = False
                 ElseIf GridView1.Columns(count).Name.EndsWith("DIFF(%)") Then
                     GridView1.Columns(count).Visible = False
@@ -475,9 +482,10 @@ Public Class ucAnalCont
         ' Drops the three-character prefix of the column Name to get the configured title.
         theColTitle = invoiceName.Remove(0, 3)
         cmd.Connection = myDad.myOleConnection
-        ' LY columns have no configuration row of their own, so no query is run for them.
-        If theColTitle.EndsWith("LY") Then
-            If colType = "colBGCol" Then
+        ' LY columns have no configuration row of their own, so no query is run for them. A
+        ' current-year column whose title ends in "LY" is text, and keeps its own colours.
+        If theColTitle.EndsWith("LY") AndAlso GridView1.Columns.ColumnByName(invoiceName).ColumnType Is GetType(Double) Then
+            If String.Equals(colType, "colBGCol", StringComparison.OrdinalIgnoreCase) Then
                 theColor = Drawing.Color.Blue
             Else
             End If

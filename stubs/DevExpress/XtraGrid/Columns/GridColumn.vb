@@ -190,6 +190,10 @@ Namespace DevExpress.XtraGrid.Columns
             Return If(List.Find(Function(c) c.FieldName = fieldName), List.Find(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase)))
         End Function
 
+        Public Function ColumnByName(columnName As String) As GridColumn
+            Return List.Find(Function(c) c.Name = columnName)
+        End Function
+
         Friend Function IndexOf(c As GridColumn) As Integer
             Return List.IndexOf(c)
         End Function
