@@ -90,7 +90,7 @@ Public Class ucCustomerContact
             cboxTitle.ShowPopup()
 
         Catch ex As Exception
-
+            s3GBCode.cMsgBoxOK("Ok", "Error loading the titles.", "Error", False, False)
         End Try
 
     End Sub
