@@ -142,7 +142,7 @@ Public Class ucHelpdeskStats
 
             cSQLStr = "SELECT COUNT(SYSHELPDESKJOBS) " & _
                 "FROM agHELPDESKJOBS " & _
-                "WHERE iASSIGNEDTO" & cJobStaff & " AND iSTATUS<>" & myMum.myCompSYSID.ToString & " AND dESTCOMPDATE<'" & Format(Now, cnstDTBINFORMAT) & "'" & myMum.DoNotIncludeSQLStr & DateStrClosing & DateStrJobs
+                "WHERE iASSIGNEDTO" & cJobStaff & " AND iSTATUS<>" & myMum.myCompSYSID.ToString & " AND ISTATUS <> " & cancelledid & " AND dESTCOMPDATE<'" & Format(Now, cnstDTBINFORMAT) & "'" & myMum.DoNotIncludeSQLStr & DateStrClosing & DateStrJobs
             myOleTotCommand.CommandText = cSQLStr
             txtOpenLate.Text = "Total Open Late Jobs: " & myOleTotCommand.ExecuteScalar()
 
