@@ -132,6 +132,7 @@ Public Class ucSalesOrdLevels
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
 
+        If gvLevels.GetRowCellValue(gvLevels.FocusedRowHandle, sIDFIELD) Is Nothing Then Exit Sub
         Dim bCanGo As Boolean = False
         ' A level whose ID appears on any s3ORDERTYPE row is kept. True here stops the delete.
         If s3GBCode.GetID(sOrdTypeField, "s3ORDERTYPE", sOrdTypeField & "=" & gvLevels.GetRowCellValue(gvLevels.FocusedRowHandle, sIDFIELD).ToString, myDad) <> 0 Then
@@ -159,6 +160,7 @@ Public Class ucSalesOrdLevels
 
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
 
+        If gvLevels.GetRowCellValue(gvLevels.FocusedRowHandle, sIDFIELD) Is Nothing Then Exit Sub
         If IsTypeOK(True) = True Then
             If s3GBCode.cMsgBox("Yes", "No", "Warning: Changing the name of the level may have an undesired affect on the system as some areas may rely on the name. Are you sure you want to do this?", "Please Confirm", False, False) = 1 Then
 
