@@ -60,8 +60,14 @@ Public Class ucStockStruct
         New System.Data.OleDb.OleDbDataAdapter(mySQL, _
         myDAD.myOleConnection)
         ' Rows come from the join. A structure row with more than one agDOCUMENTSTORE link appears
-        ' once per link.
+        ' once per link, so only one copy is kept, one that names its program where any does.
         myDataAdapter.Fill(myStructure)
+        For dupIter As Integer = myStructure.Rows.Count - 1 To 0 Step -1
+            Dim dupRows() As DataRow = myStructure.Select("sysStockStructure = " & FixNullInt(myStructure.Rows(dupIter).Item("sysStockStructure")), "[Program Name] DESC")
+            If dupRows.Length > 1 AndAlso dupRows(0) IsNot myStructure.Rows(dupIter) Then
+                myStructure.Rows.RemoveAt(dupIter)
+            End If
+        Next
 
         'add new columns
         Dim newCol As System.Data.DataColumn = New System.Data.DataColumn("Types")
@@ -109,6 +115,7 @@ Public Class ucStockStruct
         Next
 
 
+        myStructure.AcceptChanges()
         makeDataTableRO(myStructure)
         btnSaveDimensions.Text = "Save Dimensions"
         btnRemSide.Enabled = True
@@ -117,7 +124,7 @@ Public Class ucStockStruct
         ' blank shows every row.
         If cbWorkType.Text <> "ALL" And cbWorkType.Text <> "" Then
             btnNewSide.Enabled = True
-            grdViewStructure.ActiveFilterString = "[Work Type Name] = '" & cbWorkType.Text & "'"
+            grdViewStructure.ActiveFilterString = "[Work Type Name] = '" & Replace(cbWorkType.Text, "'", "''") & "'"
         Else
             grdViewStructure.ActiveFilterString = ""
         End If
@@ -189,6 +196,7 @@ Public Class ucStockStruct
                 End If
             End If
         End If
+        myDoc.Dispose()
     End Sub
 
     ''' <summary>
@@ -281,12 +289,12 @@ Public Class ucStockStruct
 
                             End If
                             If FixNullInt(dataR.Item("startY")) > FixNullInt(res.Fields("sZ").Value) Or _
-                            FixNullInt(dataR.Item("endY") > FixNullInt(res.Fields("sZ").Value)) Then
+                            FixNullInt(dataR.Item("endY")) > FixNullInt(res.Fields("sZ").Value) Then
                                 cMsgBoxOK("OK", "The end Y co-ordinate is greater than the Y Dimension of the side " & sideNum & ".", "Error", True, True)
                                 myRes = True
                                 Exit For
                             End If
-                            If FixNullInt(dataR.Item("startZ")) > FixNullInt(res.Fields("sY").Value) And FixNullInt(dataR.Item("endZ")) > FixNullInt(res.Fields("sY").Value) Then
+                            If FixNullInt(dataR.Item("startZ")) > FixNullInt(res.Fields("sY").Value) Or FixNullInt(dataR.Item("endZ")) > FixNullInt(res.Fields("sY").Value) Then
                                 cMsgBoxOK("OK", "The end Z co-ordinate is greater than the Z Dimension of the side " & sideNum & ".", "Error", True, True)
                                 myRes = True
                                 Exit For
@@ -296,6 +304,7 @@ Public Class ucStockStruct
             Next
 
         End If
+        res.Close()
         Return myRes
     End Function
 
@@ -338,10 +347,12 @@ Public Class ucStockStruct
                 If myStockStruc.AgCanvas3D1.itemHasSides(myStockStruc.currStockID, dataR.Item("SideNumber")) = True Or myStockStruc.AgCanvas3D1.itemHasSides(myStockStruc.currStockID, 0) = False Then
                     'make sure that the sides selected are already set up
                     If typeCode > 0 Then
-                        ' Every row gets a new key from GetNewSeed on each save, so keys loaded
-                        ' earlier do not carry over.
+                        ' A saved row keeps its loaded key, so its links stay attached. A new row
+                        ' gets a key from GetNewSeed.
+                        Dim rowKey As Integer = FixNullInt(dataR.Item("sysStockStructure"))
+                        If rowKey = 0 Then rowKey = GetNewSeed(myDAD)
                         mySQL &= "INSERT INTO AGSTOCKSTRUCTURE(SYSSTOCKSTRUCTURE, SSTOCKID, ROUTECODE, STARTX, STARTY, STARTZ, ENDX, ENDY, ENDZ, SIDENUMBER, SUBTYPE, sysRouteID) VALUES (" & _
-                        GetNewSeed(myDAD) & ", " & stockID & ", " & typeCode & ", " & FixNullDbl(dataR.Item("StartX")) & ", " & FixNullDbl(dataR.Item("StartY")) & ", " & _
+                        rowKey & ", " & stockID & ", " & typeCode & ", " & FixNullDbl(dataR.Item("StartX")) & ", " & FixNullDbl(dataR.Item("StartY")) & ", " & _
                         FixNullDbl(dataR.Item("StartZ")) & ", " & FixNullDbl(dataR.Item("EndX")) & ", " & FixNullDbl(dataR.Item("EndY")) & ", " & FixNullDbl(dataR.Item("EndZ")) & _
                         ", " & FixNullInt(dataR.Item("SideNumber")) & ", " & subCode & ", " & routeID & ");"
                     Else
@@ -685,7 +696,7 @@ Public Class ucStockStruct
                 Dim errMsg As String = ""
                 popSubTypes()
                 txtCurrWorkLoad.Text = "Currently viewing " & cbWorkType.Text & " for the " & myStockStruc.frmStock.txtStockCode.Text
-                grdViewStructure.ActiveFilterString = "[Work Type Name] = '" & cbWorkType.Text & "'"
+                grdViewStructure.ActiveFilterString = "[Work Type Name] = '" & Replace(cbWorkType.Text, "'", "''") & "'"
                 grdViewStructure.FocusedRowHandle = -1
                 grdViewStructure.UnselectRow(grdViewStructure.FocusedRowHandle)
                 Dim counter As Integer = grdViewStructure.RowCount
@@ -817,9 +828,11 @@ Public Class ucStockStruct
     End Sub
 
     Private Sub grdViewStructure_ColumnWidthChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ColumnEventArgs) Handles grdViewStructure.ColumnWidthChanged
-        ' Any column resize rebuilds the table from the database, so edits not yet saved do not
-        ' survive it.
-        loadStructure(recordID, cbWorkType.Text)
+        ' A column resize rebuilds the table from the database only while there are no edits
+        ' not yet saved.
+        If myStructure.GetChanges() Is Nothing Then
+            loadStructure(recordID, cbWorkType.Text)
+        End If
     End Sub
 
     ''' <summary>
@@ -934,6 +947,7 @@ Public Class ucStockStruct
                 rsSub.MoveNext()
             Loop
         End If
+        rsSub.Close()
 
     End Sub
 
@@ -957,6 +971,7 @@ Public Class ucStockStruct
         For Each SubCont In ParentCont.Controls
             If SubCont.Controls.Count > 0 Then ItterateControls(SubCont)
             Try
+                RemoveHandler SubCont.MouseHover, AddressOf DoHelp
                 AddHandler SubCont.MouseHover, AddressOf DoHelp
             Catch ex
             End Try
