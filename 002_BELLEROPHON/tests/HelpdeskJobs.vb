@@ -76,6 +76,25 @@ Public Class HelpdeskJobs
         Assert.True(CBool(s.Sql("SELECT bREAD FROM s3USERMESSAGES WHERE SYSID = ?", 900002).Fields("bREAD").Value))
     End Sub
 
+    ' The application menu's User Options: My Internet opens one browser tab however often it is
+    ' clicked; My Internet and My Interaction, their tabs closed by a double-click, open again.
+    <Fact>
+    Public Sub UserOptionsOpensATabOnceAndAgainOnceClosed()
+        s.Boxes.Run(Sub() s.Main.bbiUserOptions.PerformClick())
+        Dim m = Session.Find(Of myUserMenu)(s.Main.xtcMain.SelectedTabPage)
+        Dim open = Function(text As String) m.tcUserMenu.TabPages.Cast(Of TabPage)().Count(Function(p) p.Text = text)
+        s.Boxes.Run(Sub() Session.Click(m.btnInternet))
+        s.Boxes.Run(Sub() Session.Click(m.btnInternet))
+        Assert.Equal(1, open("My Internet"))
+        For Each item In {Tuple.Create(m.btnInternet, "My Internet"), Tuple.Create(m.btnInteract, "My Interaction")}
+            s.Boxes.Run(Sub() Session.Click(item.Item1))
+            s.Boxes.Run(Sub() Session.Invoke(m.tcUserMenu, "OnDoubleClick", EventArgs.Empty))
+            Assert.Equal(0, open(item.Item2))
+            s.Boxes.Run(Sub() Session.Click(item.Item1))
+            Assert.Equal(1, open(item.Item2))
+        Next
+    End Sub
+
     ' The Report Creation Tool offers the fields of agREPORTFIELDS to its formulas and totals.
     <Fact>
     Public Sub ReportCreationToolOffersTheReportFields()
