@@ -716,6 +716,16 @@ Public Class AnalysisHrItJobs
         Assert.Equal("0", f.txtGrandTotFin.Text)
         Dim ex = Assert.ThrowsAny(Of Exception)(Sub() s.Boxes.Run(Sub() f.SimpleButton2.PerformClick()))
         Assert.IsType(Of Drawing.Printing.InvalidPrinterException)(If(ex.InnerException, ex))
+        ' By period it offers the period's weeks, numbered as Week No. numbers them (week 1 holds the
+        ' first Thursday): a month of this year that starts on a Monday offers that Monday's week first.
+        Dim monday = Enumerable.Range(2, 11).Select(Function(i) New Date(Today.Year, i, 1)).First(Function(d) d.DayOfWeek = DayOfWeek.Monday)
+        Dim pick = Sub(c As DevExpress.XtraEditors.ComboBoxEdit) c.SelectedIndex = Enumerable.Range(0, c.Properties.Items.Count).First(Function(i) CInt(c.Properties.Items(i)) = monday.Month)
+        Assert.Empty(s.Saying(Sub()
+                                  If monday.Month > Today.Month Then pick(f.cbPerTo)   ' (the end first when it moves on)
+                                  pick(f.cbPerFrom)
+                                  pick(f.cbPerTo)
+                              End Sub))
+        Assert.Equal(CStr(Globalization.CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(monday, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)), CStr(f.cbWeek.Properties.Items(0)))
     End Sub
 
     ' Intake Analysis by week number of a financial year (not this year's) whose 1 January is a
