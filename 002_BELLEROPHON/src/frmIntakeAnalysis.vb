@@ -138,9 +138,8 @@ Public Class frmIntakeAnalysis
         Dim counter As Integer
 
 
-        ' This is today at midnight, so the comparison includes the period's start day. The Format
-        ' and CDate round trip assumes the current culture reads dd/MM/yyyy.
-        queryDate = CDate(Format(Now, "dd/MM/yyyy"))
+        ' This is today at midnight, so the comparison includes the period's start day.
+        queryDate = Now.Date
 
         nSQL = "SELECT * FROM agACCOUNTPERIODS"
 
@@ -942,6 +941,8 @@ Public Class frmIntakeAnalysis
     End Sub
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
+        If m_PrintBitmap IsNot Nothing Then m_PrintBitmap.Dispose()
+        If m_PrintDocument IsNot Nothing Then m_PrintDocument.Dispose()
         m_PrintBitmap = GetFormImage()
 
         Dim printDialog1 As New PrintDialog
