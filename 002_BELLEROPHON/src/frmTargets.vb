@@ -46,9 +46,9 @@ Public Class frmTargets
         CalcYear = ""
 
         myPeriods = New Recordset
-        ' Going through a date-only string drops the time of day, so a period whose end date is
+        ' The date alone drops the time of day, so a period whose end date is
         ' today still matches.
-        dd = CDate(Format(Now(), "dd/MM/yyyy"))
+        dd = Now.Date
         sSQL = "SELECT * FROM s3ACCOUNTPERIODS"
         ' A keyset cursor is used so RecordCount is known up front. A forward-only cursor reports
         ' -1 and the loop would not run.
