@@ -694,6 +694,19 @@ Public Class AnalysisHrItJobs
         Assert.Equal("Intake Division", division.LabelControl1.Text)
         Assert.Equal({"Trade", "5.00"}, {CStr(division.GridView1.GetRowCellValue(0, division.GridView1.Columns(0))), CStr(division.GridView1.GetRowCellValue(0, "Units"))})
         Assert.Equal("5", f.txtGrandTotStat.Text)
+        ' A second column of the same sum, titled ASSEMBLY, shows when last year (whose year before
+        ' has no periods: no last-year columns) is viewed.
+        a.txtColName.Text = "ASSEMBLY"
+        Assert.Equal({"[Doors]"}, click(a.btnAdd))
+        Assert.Equal({"SQL successfully generated for intake reports."}, click(a.SimpleButton4))
+        s.Boxes.Run(Sub()
+                        f.chUseThisYear.Checked = False
+                        f.chUsePeriodNum.Checked = False
+                        f.cbFinYear.Text = (Today.Year - 1).ToString()
+                    End Sub)
+        Assert.Equal({"There are no periods setup for the previous financial year so last year totals and difference column will not be shown."}, s.Saying(Sub() f.SimpleButton1.PerformClick()))
+        division = Session.Find(Of ucAnalCont)(f)
+        Assert.True(division.GridView1.Columns("ASSEMBLY").Visible)
     End Sub
 
     ' Intake Analysis, once the financial periods are set up as its message asks, opens on the
@@ -703,6 +716,7 @@ Public Class AnalysisHrItJobs
     <Fact>
     Public Sub IntakeAnalysisOpensOnTheCurrentPeriod()
         AddPeriods("agACCOUNTPERIODS", 980000)
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
         Dim f = Session.Find(Of frmIntakeAnalysis)(page)
@@ -730,10 +744,12 @@ Public Class AnalysisHrItJobs
 
     ' Intake Analysis by week number of a financial year (not this year's) whose 1 January is a
     ' Wednesday, 2025: week 1 starts on Monday 30 December 2024, and each week chosen starts seven
-    ' days after the one before.
+    ' days after the one before. Its summary page counts the weeks alike.
     <Fact>
     Public Sub IntakeAnalysisWeeksOfAYearStartingOnAWednesday()
         AddPeriods("agACCOUNTPERIODS", 980000)
+        AddPeriods("s3ACCOUNTPERIODS", 970000)
+        Insert("s3ACCOUNTPERIODS", "SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND", 970100, "2025", 1, "01/01/2025 0:00", "01/31/2025 23:59")
         Dim page As DevExpress.XtraTab.XtraTabPage = Nothing
         Assert.Empty(s.Saying(Sub() page = OpenFresh("Analysis", "Intake Analysis", "Intake Analysis")))
         Dim f = Session.Find(Of frmIntakeAnalysis)(page)
@@ -744,6 +760,16 @@ Public Class AnalysisHrItJobs
                                   f.cbWeek.Text = "3"
                               End Sub))
         Assert.StartsWith("Dates: 13/01/2025 to 19/01/2025", f.LabelControl4.Text)
+        Dim menu = Session.Find(Of myAnalysisMenu)(f.XtraTabPage2)
+        Assert.Empty(s.Saying(Sub()
+                                  menu.cbUseThisYear.Checked = False
+                                  menu.cbPeriodFrom.SelectedItem = "1"
+                                  menu.cbPeriodTo.SelectedItem = "1"
+                                  menu.cbYear.SelectedItem = "2025"
+                                  menu.cbWeekNo.Checked = True
+                                  menu.cbWeekNos.SelectedItem = "3"
+                              End Sub))
+        Assert.Equal({"13/01/2025", "19/01/2025"}, {menu.lDateFrom.Text, menu.lDateTo.Text})
     End Sub
 
 End Class
