@@ -153,6 +153,8 @@ Partial Public Class frmWorktops
     ByVal e As System.EventArgs) Handles btnPrint.Click
         ' The bitmap is captured before printing starts, because PrintPage draws the stored
         ' m_PrintBitmap.
+        If m_PrintBitmap IsNot Nothing Then m_PrintBitmap.Dispose()
+        If m_PrintDocument IsNot Nothing Then m_PrintDocument.Dispose()
         m_PrintBitmap = GetFormImage()
         m_PrintDocument = New PrintDocument()
         m_PrintDocument.DefaultPageSettings.Landscape = True
