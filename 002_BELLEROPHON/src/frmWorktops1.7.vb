@@ -127,6 +127,8 @@ Partial Public Class frmWorktops1
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        If m_PrintBitmap IsNot Nothing Then m_PrintBitmap.Dispose()
+        If m_PrintDocument IsNot Nothing Then m_PrintDocument.Dispose()
         m_PrintBitmap = GetFormImage()
         m_PrintDocument = New Drawing.Printing.PrintDocument
         ' Landscape suits the wide cutting layout. Print sends to the default printer with no
