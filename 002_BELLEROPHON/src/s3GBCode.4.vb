@@ -56,6 +56,7 @@ Partial Module s3GBCode
         If frmLget.lvPicker.SelectedItems.Count > 0 Then
             DbPickerListView = frmLget.lvPicker.SelectedItems(0).SubItems(myReturnCol).Text
         End If
+        frmLget.Dispose()
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Function
@@ -96,6 +97,7 @@ Partial Module s3GBCode
             s3GoLiveDates.myID = CLng(frmLget.lvPicker.SelectedItems(0).SubItems(1).Text)
             DbPickerListViewStruct = frmLget.lvPicker.SelectedItems(0).SubItems(myReturnCol).Text
         End If
+        frmLget.Dispose()
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Function
@@ -223,7 +225,7 @@ Partial Module s3GBCode
                     blnFound = True
                 Else
                     If strFind.Length = 1 Or strFind.Length = 0 Then
-                        cbo.SelectedIndex = 0
+                        If cbo.Items.Count > 0 Then cbo.SelectedIndex = 0
                         cbo.SelectionStart = 0
                         cbo.SelectionLength = Len(cbo.Text)
                         blnFound = True
@@ -304,6 +306,7 @@ Partial Module s3GBCode
                 SystemALERT(myMain, CLng(myRec.Fields("sUSERID").Value.ToString), Message)
                 myRec.MoveNext()
             End While
+            myRec.Close()
 
         Catch ex As Exception
 
@@ -323,6 +326,7 @@ Partial Module s3GBCode
 
                 myRec.MoveNext()
             End While
+            myRec.Close()
         Catch ex As Exception
 
         End Try
@@ -438,7 +442,7 @@ Partial Module s3GBCode
         Dim fsRead As FileStream
         Dim uImage() As Byte = Nothing
         Dim sFileSIG As String
-        Dim lLongfile As Short
+        Dim lLongfile As Integer
 
         Try
             mySQL = "SELECT sSIGNATURE FROM s3ORDERINFO where sORDERID=" & Val(sORDER).ToString
@@ -455,13 +459,13 @@ Partial Module s3GBCode
                 fsRead = New FileStream(cnstFILEPATH & sFileSIG, FileMode.Open, FileAccess.Read)
                 myStr = Nothing
                 lLongfile = fsRead.Length
-                ReDim uImage(lLongfile)
+                ReDim uImage(lLongfile - 1)
                 fsRead.Read(uImage, 0, lLongfile)
                 fsRead.Close()
             End If
             myRec.Close()
         Catch ex As Exception
-
+            If fsRead IsNot Nothing Then fsRead.Close()
         End Try
         Try
             Kill(cnstFILEPATH & "ag*.sig")
