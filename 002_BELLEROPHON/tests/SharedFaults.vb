@@ -47,6 +47,17 @@ Public Class SharedFaults
         Assert.Empty(s.Boxes.Said.Skip(n))
     End Sub
 
+    ' Help Desk > Customers on a database with no sales outlets yet: a letter typed in the outlet
+    ' box (the boxes complete from their lists as typed) stays, with no error.
+    <Fact>
+    Public Sub CustomersTakesALetterTypedInAnEmptyList()
+        Dim f = Session.Find(Of frmCusts)(s.Open("Help Desk", "Customers"))
+        Assert.Empty(f.cboxOutlet.Items)
+        f.cboxOutlet.Text = "H"
+        Assert.Empty(s.Saying(Sub() Session.Invoke(f.cboxOutlet, "OnKeyUp", New KeyEventArgs(Keys.H))))
+        Assert.Equal("H", f.cboxOutlet.Text)
+    End Sub
+
     ' Finance > Purchasing opens its menu for a user given purchasing power in Purchase Management
     ' (EnterBuyer opens it, finds its menu and takes no box but Purchase Management's own).
     <Fact>
