@@ -612,3 +612,28 @@ Public Class BetaSecurityCodesJob
         Assert.Equal(codes(1), s.Scalar("SELECT c.sCODE FROM s3SECCODES c JOIN s3STAFF st ON st.SYSID = c.sSTAFFID WHERE st.SURNAME = ? AND c.sUSED = 'False'", "Trader"))
     End Sub
 End Class
+
+' Sales Order Maint., on a database of its own: its Remove and Change want a level with nothing in it.
+Public Class BetaOrderLevelsJob
+    Inherits BetaScreens
+    Implements IClassFixture(Of HelpdeskSession)
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        MyBase.New(s)
+    End Sub
+
+    ' Sales Order Maint.: Remove, and Change with a new name typed, on a level with nothing in it yet
+    ' change nothing and say nothing.
+    <Fact>
+    Public Sub SalesOrderMaintRemoveAndChangeOnAnEmptyLevelDoNothing()
+        Dim sm = s.SysMenu()
+        Dim f = Place(New frmSalesOrdsMaint With {.myDad = s.Main, .myMum = sm}, sm.xtcSystem, sm.bbiSalesOrdMaint.Caption, Sub(x) x.FormStart(), "System Options")
+        sm.bSOMaint = True
+        Dim level = f.xscOrderLevels.Controls.OfType(Of ucSalesOrdLevels)().Single(Function(l) l.lblType.Text = "Full/Sundry")
+        Assert.Equal(0, level.gvLevels.RowCount)
+        Assert.Empty(s.Clicking(level.btnRemove))
+        level.txtName.Text = "SUNDRY"
+        Assert.Empty(s.Clicking(level.btnChange))
+        Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL7"))
+    End Sub
+End Class
