@@ -113,7 +113,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub PopulateColumns()
             Columns.Clear()
             For Each p As PropertyDescriptor In Props()
-                If Not GetType(IList).IsAssignableFrom(p.PropertyType) Then Columns.Add(p.Name)
+                If Not GetType(IList).IsAssignableFrom(p.PropertyType) OrElse p.PropertyType Is GetType(Byte()) Then Columns.Add(p.Name)
             Next
             BuildColumns()
         End Sub
