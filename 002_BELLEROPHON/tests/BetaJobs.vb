@@ -637,3 +637,113 @@ Public Class BetaOrderLevelsJob
         Assert.Equal("0", s.Scalar("SELECT COUNT(*) FROM s3ORDERTYPELEVEL7"))
     End Sub
 End Class
+
+' Stock Records' newer item screen, on a database of its own: its job enters a texture, which the
+' Stock Texture job counts.
+Public Class BetaStockStructureJob
+    Inherits BetaScreens
+    Implements IClassFixture(Of HelpdeskSession)
+
+    Public Sub New(ByVal s As HelpdeskSession)
+        MyBase.New(s)
+    End Sub
+
+    ' Stock Records' newer item screen (placed in Stock Records as openStockModule places it once the
+    ' gate has passed), Structure page: a side of a work type that uses X only is added on side 5 (its
+    ' Y left empty) and saved; with its program and a revision of it linked, the side is changed and
+    ' saved twice, and stays one row under its key, showing its program and link.
+    <Fact>
+    Public Sub StockRecordsNewSavesASideOnceKeepingItsProgramLink()
+        Dim id = StockItem("CARC9", "Maple")
+        Dim sr = Session.Find(Of frmStockRecords)(s.OpenFresh("Stock & M.R.P", "Stock Records"))
+        Assert.Empty(s.Clicking(sr.btEdit))
+        sr.tbCode.Text = "CARC9"
+        Assert.Empty(s.Clicking(sr.bCodeSearch))
+        For Each size In {New With {.Box = sr.lXd, .Value = "720"}, New With {.Box = sr.lyd, .Value = "560"}, New With {.Box = sr.lzd, .Value = "18"}}
+            Assert.Empty(ClickOn(size.Box))
+            sr.EditBox.Text = size.Value
+            s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sr.EditBox, {New KeyPressEventArgs(ChrW(13))}))
+        Next
+        ' (a texture for the item's material, as Stock Texture makes and links it: the 3D view draws on it)
+        InGroupOf(s.Main.nbiStockTexture)
+        Dim tx = Place(New frmStockTexture With {.myDad = s.Main}, s.Main.xtcMain, "Stock Texture",
+                       Sub(x)
+                           x.popMatTextsGrid(-1) : x.popTextsGrid(-1) : x.popMaterials() : x.popTextures() : x.resetScreen()
+                           x.tcTextures.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
+                           x.tcTextures.SelectedTabPageIndex = 0
+                       End Sub)
+        s.Main.bStockTexture = True
+        s.Boxes.Run(Sub() tx.btnClearTexture.PerformClick())
+        tx.txtTextName.Text = "Maple"
+        Assert.Empty(s.Clicking(tx.btnAddTexture))
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In tx.chLBMaterials.Items
+            item.CheckState = If(CStr(item.Value) = "STANDARD", CheckState.Checked, CheckState.Unchecked)
+        Next
+        tx.imgLB.SelectedIndex = Enumerable.Range(0, tx.imgLB.Items.Count).Single(Function(i) CStr(tx.imgLB.Items(i).Value) = "Maple")
+        Assert.Empty(s.Clicking(tx.btnLinkMatToText))
+        ' (a work type shown on the structure that uses X only (Route Maintenance, in the default machine
+        ' group as Machine Management writes it) and a route stage of it (Routes New))
+        s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 990901, "Cutting", "")
+        Dim rm = Session.Find(Of frmRouteMaintenance)(s.OpenFresh("Stock & M.R.P", "Route Maintenance"))
+        rm.txtroutename.Text = "Groove" : rm.ChkX.Checked = True : rm.chShowWork.Checked = True
+        Assert.Empty(s.Clicking(rm.BtnAdd))
+        Dim rn = Session.Find(Of frmRoutes)(s.OpenFresh("Stock & M.R.P", "Routes New"))
+        rn.TxtRouteName.Text = "Groove cut" : rn.TxtCode.Text = "GC1" : rn.TxtCost.Text = "1"
+        Assert.Empty(s.Clicking(rn.BtnAdd))
+        s.Boxes.Run(Sub() rn.GvRoutes.FocusedRowHandle = Enumerable.Range(0, rn.GvRoutes.RowCount).Single(Function(i) CStr(rn.GvRoutes.GetRowCellValue(i, "Description")) = "Groove cut"))
+        s.Boxes.Run(Sub() rn.ComType.SelectedItem = "Groove")
+        Assert.Empty(s.Clicking(rn.BtnAddType))
+        InGroupOf(s.Main.nbiStockRec)
+        Dim page As New XtraTabPage With {.Text = "Stock Records"}
+        Dim sr2 As New frmStockRecords With {.TopLevel = False, .Dock = DockStyle.Fill, .Visible = True, .myDad = s.Main, .myMum = s.Main}
+        Dim f As frmStockRecordsNew = Nothing
+        s.Boxes.Run(Sub()
+                        sr2.GetFirstRec()
+                        page.Controls.Add(sr2)
+                        s.Main.xtcMain.TabPages.Add(page)
+                        s.Main.xtcMain.SelectedTabPage = page
+                        sr2.XtraTabControl1.SelectedTabPageIndex = 0
+                        sr2.myPage = page
+                        sr2.FormStart()
+                        f = New frmStockRecordsNew With {.myDad = s.Main, .TopLevel = False, .Dock = DockStyle.Fill, .Visible = True, .bLoading = True}
+                        f.initForms()
+                        f.getRecord(CInt(id))
+                        sr2.XtraTabPage2.Controls.Clear()
+                        sr2.XtraTabPage2.Controls.Add(f)
+                        f.rbPgDetails.SelectedPage = f.rbDetails
+                        f.addBOMHandle()
+                        f.bLoading = False
+                    End Sub)
+        ' the stage added to the item's routing (Routing page), then the Structure page
+        Assert.Empty(s.Saying(Sub() f.rbPgDetails.SelectedPage = f.rbRouting))
+        Dim rt = f.frmRouting
+        s.Boxes.Run(Sub() rt.grdViewRouting2.FocusedRowHandle = Enumerable.Range(0, rt.grdViewRouting2.RowCount).Single(Function(i) CStr(rt.grdViewRouting2.GetRowCellValue(i, "Description")) = "Groove cut"))
+        Assert.Empty(s.Clicking(rt.btnRouteAddItemRoute))
+        Assert.Empty(s.Saying(Sub() f.rbPgDetails.SelectedPage = f.rbStructure))
+        Dim uc = f.frmStructure.ucStockStructCont
+        Dim v = uc.grdViewStructure
+        Assert.Empty(s.Saying(Sub() uc.cbWorkType.SelectedItem = "Groove"))
+        Assert.Empty(s.Clicking(uc.btnNewSide))
+        s.Boxes.Run(Sub() v.SetRowCellValue(v.FocusedRowHandle, "sideNumber", 5))
+        Assert.Empty(s.Clicking(uc.btnSaveDimensions))
+        Dim key = s.Scalar("SELECT SYSSTOCKSTRUCTURE FROM agSTOCKSTRUCTURE WHERE SSTOCKID = ? AND SIDENUMBER = 5 AND ENDX = 720", id)
+        ' (the side's program and a revision of it, as Add Link and the document list's Update write them:
+        ' the file picker they open is not to be worked here)
+        s.Sql("INSERT INTO agDOCUMENTSTORE (SYSDOCUMENTSTOREID, rNAME, docType, Revision, userID, docCategory, refNum, linkID, progName) VALUES (?, 'groove.nc', '.nc', 0, ?, 'Stock Structure', '', ?, 'GROOVE'), (?, 'groove.nc', '.nc', 1, ?, 'Stock Structure', '', ?, NULL)", 990911, s.Main.UserId, key, 990912, s.Main.UserId, key)
+        For Each endX In {700, 690}
+            Assert.Empty(s.Saying(Sub() uc.cbWorkType.SelectedItem = "Groove"))
+            s.Boxes.Run(Sub() v.FocusedRowHandle = 0)
+            s.Boxes.Run(Sub() v.SetRowCellValue(0, "endX", endX))
+            Assert.Empty(s.Clicking(uc.btnSaveDimensions))
+        Next
+        Dim rs = s.Sql("SELECT SYSSTOCKSTRUCTURE, ENDX FROM agSTOCKSTRUCTURE WHERE SSTOCKID = ?", id)
+        Dim saved As New List(Of String)
+        While Not rs.EOF
+            saved.Add(rs.Fields(0).Value & " " & rs.Fields(1).Value)
+            rs.MoveNext()
+        End While
+        Assert.Equal({key & " 690"}, saved)
+        Assert.Equal(1, v.RowCount)
+        Assert.Equal({"GROOVE", "View Link"}, {Convert.ToString(v.GetRowCellValue(0, "Program Name")), Convert.ToString(v.GetRowCellValue(0, "Link To Programs"))})
+    End Sub
+End Class
