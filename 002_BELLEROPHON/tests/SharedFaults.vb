@@ -117,4 +117,26 @@ Public Class SharedFaults
         Dim f = Session.Find(Of frmRoutes)(s.OpenBehindGate("Stock & M.R.P", "Routes New"))
         Assert.Equal({"E1", "S1", "S2"}, Enumerable.Range(0, f.GvRoutes.RowCount).Select(Function(i) CStr(f.GvRoutes.GetRowCellValue(i, "Code"))))
     End Sub
+
+    ' Sales Orders' Import reads a Planit report (an RTF file) to its end when its last label,
+    ' Salesperson, is left blank, and keeps each item value in its column when a cell line ends in
+    ' a space.
+    <Fact>
+    Public Sub PlanitImportReadsAReportWithABlankLastLabel()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "Planit " & Guid.NewGuid().ToString("N") & ".rtf")
+        IO.File.WriteAllLines(file, {"{\rtf1\ansi\deff0{\fonttbl{\f0 Arial;}}", "\b Range: Oak (Shaker)\par", "\b Carcase: White (Gloss)\par",
+            "\b Trim: Chrome\par", "\b Worktop: Granite\par", "\b Customer: Kent Barns\par", "\b Customer Ref: KB1\par",
+            "\b Address Line 1: 1 High Street\par", "\b Address Line 2: Ashford\par", "\b Address Line 3: Kent\par",
+            "\b Address Line 4: England\par", "\b Address Line 5: UK\par", "\b Phone: 01234 567890\par",
+            "\b Order Reference: Kitchen 1\par", "\b Postcode: TN1 1AA\par", "\b Items:\par",
+            "\trowd", "{\f0 2} ", "\cell", "{\f0 BASE600} ", "\cell", "{\f0 L} ", "\cell", "{\f0 Base unit} ", "\cell", "{\f0 600} ", "\cell", "\row",
+            "\trowd", "{\f0 1} ", "\cell", "{\f0 WALL500} ", "\cell", "{\f0 R} ", "\cell", "{\f0 Wall unit} ", "\cell", "{\f0 500} ", "\cell", "\row",
+            "\b Salesperson:\par", "}"})
+        Dim pl As s3Imports.PlanitObj
+        Dim reading As New Threading.Thread(Sub() pl = s3Imports.PlanitImport(file)) With {.IsBackground = True}
+        reading.Start()
+        Assert.True(reading.Join(TimeSpan.FromSeconds(30)), "The import did not end.")
+        Assert.Equal({"Oak (Shaker)", "Kent Barns", "TN1 1AA"}, {pl.RANGE, pl.CUSTOMER.NAME, pl.CUSTOMER.POSTCODE})
+        Assert.Equal({"2|BASE600|L|Base unit|600", "1|WALL500|R|Wall unit|500"}, pl.ITEMS.Skip(1).Select(Function(i) i.QTY & "|" & i.CODE & "|" & i.HANDING & "|" & i.DESCRIPTION & "|" & i.DIMENSION))
+    End Sub
 End Class
