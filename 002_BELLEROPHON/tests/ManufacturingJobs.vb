@@ -598,16 +598,25 @@ Public Class ManufacturingJobs
         Assert.Equal({"You must Select a Colour from the List."}, s.Boxes.Said.Skip(n))
         ' A base unit's parts (two panels and a door) sent back, in White, for the Beam Saw's batch,
         ' are listed as soon as they are sent.
-        f.tbPartID.Text = "BU600"
-        Assert.Empty(s.Picking(Sub() f.btFind.PerformClick(), "BU600"))
-        s.Boxes.Run(Sub() Session.Invoke(f.tbColour, "OnDropDown", EventArgs.Empty))
-        s.Boxes.Run(Sub() f.tbColour.SelectedItem = "White")
-        f.tbQTY.Text = "1"
-        s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
-        s.Boxes.Run(Sub() f.cbReason.SelectedItem = "Damaged")
-        f.txtBatchNo.Text = beamBatch
-        Assert.Equal({"Send missing parts to cutting list?", "The Missing Parts were Added to the List."}, s.Saying(Sub() f.tbSend.PerformClick()))
+        Dim send = Function()
+                       f.tbPartID.Text = "BU600"
+                       Assert.Empty(s.Picking(Sub() f.btFind.PerformClick(), "BU600"))
+                       s.Boxes.Run(Sub() Session.Invoke(f.tbColour, "OnDropDown", EventArgs.Empty))
+                       s.Boxes.Run(Sub() f.tbColour.SelectedItem = "White")
+                       f.tbQTY.Text = "1"
+                       s.Boxes.Run(Sub() Session.Invoke(f.cbReason, "OnDropDown", EventArgs.Empty))
+                       s.Boxes.Run(Sub() f.cbReason.SelectedItem = "Damaged")
+                       f.txtBatchNo.Text = beamBatch
+                       Return s.Saying(Sub() f.tbSend.PerformClick())
+                   End Function
+        Assert.Equal({"Send missing parts to cutting list?", "The Missing Parts were Added to the List."}, send())
         Assert.Equal({"DR600|1", "PN600|1", "PN600|2"}, f.lvMissing.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & "|" & i.SubItems(3).Text).OrderBy(Function(t) t))
+        ' Sent eight times more, the 19 parts listed sort by their Qty column's numbers when its header is clicked.
+        For i = 1 To 8
+            send()
+        Next
+        s.Boxes.Run(Sub() Session.Invoke(f.lvMissing, "OnColumnClick", New ColumnClickEventArgs(3)))
+        Assert.Equal(Enumerable.Repeat("1", 10).Concat(Enumerable.Repeat("2", 9)), f.lvMissing.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(3).Text))
     End Sub
 
     ' Factory Orders Shop Floor lists the live orders past their amend period due within the dates asked for
