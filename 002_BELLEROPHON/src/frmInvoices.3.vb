@@ -348,9 +348,7 @@ Partial Public Class frmInvoices
 
             ' Check if the Email Address Has an Email...
             If sToEmailAddress <> "" Then
-                ' Every single email exports to the same fixed file, s3INVOICE.pdf. If the
-                ' attachment from an earlier send still holds the file, the export throws and the
-                ' catch below reports the error.
+                ' Every single email exports to the same fixed file, s3INVOICE.pdf.
                 myDataRPT.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, cnstFILEPATH & "s3INVOICE.pdf")
                 Dim att As New System.Net.Mail.Attachment(cnstFILEPATH & "s3INVOICE.pdf")
                 Dim attCust As New System.Net.Mail.Attachment(cnstFILEPATH & "s3INVOICE.pdf")

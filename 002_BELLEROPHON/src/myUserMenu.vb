@@ -99,8 +99,8 @@ Public Class myUserMenu
     End Sub
 
     Private Sub ThreadLaunchBrowser()
-        Dim mForm As New frmWeb
         If Not bMyWeb Then
+            Dim mForm As New frmWeb
             mForm.TopLevel = False
             mForm.Dock = DockStyle.Fill
             mForm.Visible = True

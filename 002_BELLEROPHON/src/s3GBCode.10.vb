@@ -484,7 +484,7 @@ Partial Module s3GBCode
                 ' Upload to DB
                 Dim sSQLDoc As String = "INSERT INTO AGDOCUMENTSTORE " & _
                         "(SYSDOCUMENTSTOREID, rNAME, docType, Revision, uploadDate, userID, docCategory, refNum, linkID) "
-                sSQLDoc = sSQLDoc & "VALUES (" & docID & ",'" & strPath & "', '" & strExt & "', " & iRev & ", '" & Format(DateTime.Now, "MM/dd/yyyy H:mm") & "', '" & myDad.UserId & "', 'Campaign', '" & CheckString(campName) & "', '" & custNo & "')"
+                sSQLDoc = sSQLDoc & "VALUES (" & docID & ",'" & CheckString(strPath) & "', '" & strExt & "', " & iRev & ", '" & Format(DateTime.Now, "MM/dd/yyyy H:mm") & "', '" & myDad.UserId & "', 'Campaign', '" & CheckString(campName) & "', '" & custNo & "')"
                 myCmd.CommandText = sSQLDoc
                 Try
                     myCmd.ExecuteScalar()
@@ -499,7 +499,7 @@ Partial Module s3GBCode
             cMsgBoxOK("OK", "There was an error sending the report email.", "Error", False, False)
         Finally
             objMsg.Dispose()
-            If TypeOf objMail Is IDisposable Then CType(objMail, IDisposable).Dispose()
+            objMail.Dispose()
         End Try
     End Sub
 
