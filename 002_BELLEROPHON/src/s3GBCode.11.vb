@@ -392,11 +392,13 @@ Partial Module s3GBCode
         End Sub
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
             Dim returnVal As Integer = -1
+            Dim xText As String = CType(x, ListViewItem).SubItems(col).Text
+            Dim yText As String = CType(y, ListViewItem).SubItems(col).Text
 
-            If Not (IsNumeric(CType(x, ListViewItem).SubItems(col).Text) AndAlso IsNumeric(CType(y, ListViewItem).SubItems(col).Text)) Then
-                returnVal = String.Compare(CType(x, ListViewItem).SubItems(col).Text, CType(y, ListViewItem).SubItems(col).Text)
+            If Not (IsNumeric(xText) AndAlso IsNumeric(yText)) Then
+                returnVal = String.Compare(xText, yText)
             Else
-                returnVal = CDbl(CType(x, ListViewItem).SubItems(col).Text).CompareTo(CDbl(CType(y, ListViewItem).SubItems(col).Text))
+                returnVal = CDbl(xText).CompareTo(CDbl(yText))
             End If
             If order = SortOrder.Descending Then
                 returnVal *= -1

@@ -121,8 +121,6 @@ Module s3GBCode
                     myRS.MoveNext()
                 Next
             End If
-        Catch ex As Exception
-            Throw
         Finally
             myRS.Close()
 

@@ -26,6 +26,32 @@ Public MustInherit Class BetaScreens
         Return f
     End Function
 
+    ' Stock Texture (Stock & M.R.P), placed as its link's handler places it.
+    Protected Function StockTexture() As frmStockTexture
+        InGroupOf(s.Main.nbiStockTexture)
+        Dim f = Place(New frmStockTexture With {.myDad = s.Main}, s.Main.xtcMain, "Stock Texture",
+                      Sub(x)
+                          x.popMatTextsGrid(-1) : x.popTextsGrid(-1) : x.popMaterials() : x.popTextures() : x.resetScreen()
+                          x.tcTextures.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
+                          x.tcTextures.SelectedTabPageIndex = 0
+                      End Sub)
+        s.Main.bStockTexture = True
+        Return f
+    End Function
+
+    ' A texture added in Stock Texture (with a copy of the Blank texture's image) and linked to one material.
+    Protected Sub AddTexture(ByVal f As frmStockTexture, ByVal name As String, ByVal material As String)
+        s.Boxes.Run(Sub() f.btnClearTexture.PerformClick())
+        f.txtTextName.Text = name
+        Assert.Empty(s.Clicking(f.btnAddTexture))
+        Assert.Equal("Update", f.btnAddTexture.Text)
+        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chLBMaterials.Items
+            item.CheckState = If(CStr(item.Value) = material, CheckState.Checked, CheckState.Unchecked)
+        Next
+        f.imgLB.SelectedIndex = Enumerable.Range(0, f.imgLB.Items.Count).Single(Function(i) CStr(f.imgLB.Items(i).Value) = name)
+        Assert.Empty(s.Clicking(f.btnLinkMatToText))
+    End Sub
+
     ' Makes the navigation group that holds a link the active one, as a click in it does.
     Protected Sub InGroupOf(ByVal item As DevExpress.XtraNavBar.NavBarItem)
         s.Main.nbcMain.ActiveGroup = s.Main.nbcMain.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().First(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)().Any(Function(l) l.Item Is item))
@@ -303,24 +329,9 @@ Public Class BetaJobs
     ' image, and each linked to a material; a texture of a name already there is refused.
     <Fact>
     Public Sub StockTextureMakesTwoTexturesLinksThemAndRefusesANameThere()
-        InGroupOf(s.Main.nbiStockTexture)
-        Dim f = Place(New frmStockTexture With {.myDad = s.Main}, s.Main.xtcMain, "Stock Texture",
-                      Sub(x)
-                          x.popMatTextsGrid(-1) : x.popTextsGrid(-1) : x.popMaterials() : x.popTextures() : x.resetScreen()
-                          x.tcTextures.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
-                          x.tcTextures.SelectedTabPageIndex = 0
-                      End Sub)
-        s.Main.bStockTexture = True
+        Dim f = StockTexture()
         For Each t In {({"Oak", "STANDARD"}), ({"Ash", "MULLION"})}
-            s.Boxes.Run(Sub() f.btnClearTexture.PerformClick())
-            f.txtTextName.Text = t(0)
-            Assert.Empty(s.Clicking(f.btnAddTexture))
-            Assert.Equal("Update", f.btnAddTexture.Text)
-            For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In f.chLBMaterials.Items
-                item.CheckState = If(CStr(item.Value) = t(1), CheckState.Checked, CheckState.Unchecked)
-            Next
-            f.imgLB.SelectedIndex = Enumerable.Range(0, f.imgLB.Items.Count).Single(Function(i) CStr(f.imgLB.Items(i).Value) = t(0))
-            Assert.Empty(s.Clicking(f.btnLinkMatToText))
+            AddTexture(f, t(0), t(1))
         Next
         Dim blank = s.Scalar("SELECT encode(iTEXTURE, 'hex') FROM agTEXTURES WHERE STEXTNAME = ?", "Blank")
         Assert.StartsWith("89504e47", blank)
@@ -665,22 +676,7 @@ Public Class BetaStockStructureJob
             s.Boxes.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sr.EditBox, {New KeyPressEventArgs(ChrW(13))}))
         Next
         ' (a texture for the item's material, as Stock Texture makes and links it: the 3D view draws on it)
-        InGroupOf(s.Main.nbiStockTexture)
-        Dim tx = Place(New frmStockTexture With {.myDad = s.Main}, s.Main.xtcMain, "Stock Texture",
-                       Sub(x)
-                           x.popMatTextsGrid(-1) : x.popTextsGrid(-1) : x.popMaterials() : x.popTextures() : x.resetScreen()
-                           x.tcTextures.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
-                           x.tcTextures.SelectedTabPageIndex = 0
-                       End Sub)
-        s.Main.bStockTexture = True
-        s.Boxes.Run(Sub() tx.btnClearTexture.PerformClick())
-        tx.txtTextName.Text = "Maple"
-        Assert.Empty(s.Clicking(tx.btnAddTexture))
-        For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In tx.chLBMaterials.Items
-            item.CheckState = If(CStr(item.Value) = "STANDARD", CheckState.Checked, CheckState.Unchecked)
-        Next
-        tx.imgLB.SelectedIndex = Enumerable.Range(0, tx.imgLB.Items.Count).Single(Function(i) CStr(tx.imgLB.Items(i).Value) = "Maple")
-        Assert.Empty(s.Clicking(tx.btnLinkMatToText))
+        AddTexture(StockTexture(), "Maple", "STANDARD")
         ' (a work type shown on the structure that uses X only (Route Maintenance, in the default machine
         ' group as Machine Management writes it) and a route stage of it (Routes New))
         s.Sql("INSERT INTO agMACHINEGROUPS (sSYSMACHINEGROUPS, sGROUPNAME, sDEFAULTGROUP, sDISPTYPE) VALUES (?, ?, 'True', ?)", 990901, "Cutting", "")
