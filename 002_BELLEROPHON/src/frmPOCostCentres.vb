@@ -36,7 +36,7 @@ Public Class frmPOCostCentres
         Dim ds As System.Data.DataTable
 
         If bFilterHidden = True Then myWhereClause = "WHERE ISNULL(bENABLED,'True')='True'"
-        'Issue 176 - added bDEFAULT to the sql below
+        'Added bDEFAULT to the sql below
         mySQL = "SELECT SYSID AS ID,CODE AS Code,DESCRIPTION AS Description, ISNULL(bENABLED,'True') AS ENABLED,ISNULL(bDEFAULT,'False') AS DEF FROM s3COSTCENTRES " & myWhereClause & " ORDER BY CODE ASC"
 
         myOleAdp = New OleDb.OleDbDataAdapter(mySQL, myDad.myOleConnection)
@@ -345,7 +345,7 @@ Public Class frmPOCostCentres
         UpdateData(myTable, "bDEFAULT", "'False'", "bDEFAULT='True'")
         'Set current row as default
         UpdateData(myTable, "bDEFAULT", "'True'", "SYSID=" & myView.GetRowCellValue(myView.FocusedRowHandle, "ID").ToString)
-        'Re-enable the Default Cost Centre Code ID when a new default cost centre code has been assigned. Issue 176
+        'Re-enable the Default Cost Centre Code ID when a new default cost centre code has been assigned.
         If sGridName = "gcCCodes" Then s3GBCode.cnstDefCostCentre = myView.GetRowCellValue(myView.FocusedRowHandle, "ID").ToString
         'Update screen
         If sGridName = "gcCCodes" Then

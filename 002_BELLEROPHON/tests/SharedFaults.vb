@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' Faults that sat under the jobs of many modules (issue 17), each met through a screen that showed
+' Faults that sat under the jobs of many modules, each met through a screen that showed
 ' it: the program's error box, Mono's RichTextBox, Str() hidden by a variable, the editors'
 ' stand-ins and ORDER BY 'alias'. Items of the groups the trial hides are opened behind the licence
 ' gate by their navigation link.
