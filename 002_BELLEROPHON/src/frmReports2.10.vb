@@ -635,7 +635,7 @@ Partial Public Class frmReports2
                             newLink.sTable2 = sTableNames2
                             ' The real table name is the text before the first underscore, so the
                             ' numeric alias suffix must be the only underscore in these names.
-                            myFromString = myFromString & Split(newLink.sTable1, "_")(0).ToString & " AS " & sTableNames1 & sFromString2 & Split(newLink.sTable2, "_")(0).ToString & " AS " & sTableNames2 & " ON " & sTableNames2 & "." & newLink.sField2 & "=" & newLink.sTable1 & "." & newLink.sField1
+                            myFromString = myFromString & Split(newLink.sTable1, "_")(0) & " AS " & sTableNames1 & sFromString2 & Split(newLink.sTable2, "_")(0) & " AS " & sTableNames2 & " ON " & sTableNames2 & "." & newLink.sField2 & "=" & newLink.sTable1 & "." & newLink.sField1
                             bLinkWasFound = False
                             bLinkHasMoved = False
                             bYes = False

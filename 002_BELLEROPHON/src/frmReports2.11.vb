@@ -47,7 +47,7 @@ Partial Public Class frmReports2
                 [iF] = 0
                 'found something so exit loop
                 Do While [iF] < myFieldsArray.Count And Not bInsertExists
-                    myPF = CType(CType(myFieldsArray.Item([iF]), PrintField), PrintField)
+                    myPF = CType(myFieldsArray.Item([iF]), PrintField)
                     If myPF.Name = myRowC.Item("Field") And myPF.ActName = myRowC.Item("Act Field") And Split(myPF.Table, "_")(0) = myRowC.Item("Table") Then
                         'Since we find something that is similar to the constraint field, the only then can we add to the parameter save list
                         bInsertExists = True

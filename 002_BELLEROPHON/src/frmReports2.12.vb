@@ -163,7 +163,7 @@ Partial Public Class frmReports2
                                 End If
                             Else
                                 myTableObject = CType(arrTables(myReportTables.Columns.Item(Split(myFieldRec.Table, "_")(0)).Ordinal - 1), DataTable)
-                                If myRS.Fields.Item(CStr(myFieldRec.Name)).Value Is DBNull.Value = False Then
+                                If myRS.Fields.Item(myFieldRec.Name).Value Is DBNull.Value = False Then
                                     ' An empty string is stored as DBNull, so blank and null
                                     ' values look the same to the report.
                                     If myRS.Fields.Item(myFieldRec.Name).Value.ToString = "" Then

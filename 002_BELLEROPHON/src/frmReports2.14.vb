@@ -22,7 +22,7 @@ Partial Public Class frmReports2
         ' The loop always scans all of arrFormulae. With duplicate IDs, the last match's name is
         ' returned, and an unmatched ID returns "".
         Do Until iLoop = arrFormulae.Count Or Search
-            myFormula = CType(CType(arrFormulae(iLoop), DocFormula), DocFormula)
+            myFormula = CType(arrFormulae(iLoop), DocFormula)
             If myFormula.ID = iFormulaID Then
                 myStatement = CType(arrFormulae(iLoop), DocFormula)
                 ' A formula's own name takes precedence, and the statement name is used only when
@@ -114,15 +114,15 @@ Partial Public Class frmReports2
                         strTotal = nTotal.Type & "(" & nTotal.FrField & ")"
                     Else
                         myTempRow.Item("Value Type") = "Formula"
-                        myTempRow.Item("Value ID") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
-                        If CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName IsNot Nothing Then
-                            myTempRow.Item("Value Name") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName
-                            nTotal.FormulaName = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName
+                        myTempRow.Item("Value ID") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).ID
+                        If CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName IsNot Nothing Then
+                            myTempRow.Item("Value Name") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName
+                            nTotal.FormulaName = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName
                         Else
-                            myTempRow.Item("Value Name") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Statement.StatementName
-                            nTotal.FormulaName = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Statement.StatementName
+                            myTempRow.Item("Value Name") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Statement.StatementName
+                            nTotal.FormulaName = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Statement.StatementName
                         End If
-                        nTotal.iFormulaID = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
+                        nTotal.iFormulaID = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).ID
                         strTotal = nTotal.Type & "(" & nTotal.FormulaName & ")"
                     End If
 
@@ -186,15 +186,15 @@ Partial Public Class frmReports2
 
                 Else
                     'edit!
-                    nRow = myTotalTable.Rows(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle)
-                    nTotalReport = CType(arrReportTotals(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle), ReportTotal)
+                    nRow = myTotalTable.Rows(gridviewTotals.FocusedRowHandle)
+                    nTotalReport = CType(arrReportTotals(gridviewTotals.FocusedRowHandle), ReportTotal)
                     nTotal = CType(nTotalReport.rTotal, RunningTotal)
                     ' The column is looked up by its current name before any setting of nTotal
                     ' changes, because GetTotalColumnName derives the name from those settings.
                     ' The column is renamed only at the end.
                     strTotal = "#" & GetTotalColumnName(nTotal)
                     nColumn = CType(myReportTotals.Columns.Item(strTotal), DataColumn)
-                    nTotal.Type = CType(comboboxTotalType, ComboBoxEdit).Text
+                    nTotal.Type = comboboxTotalType.Text
                     If radiogroupTotal.SelectedIndex = 0 Then
                         'field
                         nRow.Item("Value Type") = "Field"
@@ -207,23 +207,23 @@ Partial Public Class frmReports2
                         ' Only one of iFieldID and iFormulaID stays nonzero, so switching a total
                         ' to a field clears its formula ID.
                         nTotal.iFormulaID = 0
-                        comboCalcTotal.Properties.Items(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle) = nTotal.Type & "(" & nTotal.FrField & ")"
+                        comboCalcTotal.Properties.Items(gridviewTotals.FocusedRowHandle) = nTotal.Type & "(" & nTotal.FrField & ")"
                     Else
                         nRow.Item("Value Type") = "Formula"
-                        nRow.Item("Value ID") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
-                        If CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName IsNot Nothing Then
-                            nRow.Item("Value Name") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName
-                            nTotal.FormulaName = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Formula.FormulaName
+                        nRow.Item("Value ID") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).ID
+                        If CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName IsNot Nothing Then
+                            nRow.Item("Value Name") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName
+                            nTotal.FormulaName = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Formula.FormulaName
                         Else
-                            nRow.Item("Value Name") = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Statement.StatementName
-                            nTotal.FormulaName = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).Statement.StatementName
+                            nRow.Item("Value Name") = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Statement.StatementName
+                            nTotal.FormulaName = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).Statement.StatementName
                         End If
-                        nTotal.iFormulaID = CType(arrFormulaeView(CType(comboTotal, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex), DocFormula).ID
+                        nTotal.iFormulaID = CType(arrFormulaeView(comboTotal.SelectedIndex), DocFormula).ID
                         ' Switching a total to a formula clears its field ID.
                         nTotal.iFieldID = 0
-                        comboCalcTotal.Properties.Items(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle) = nTotal.Type & "(" & nTotal.FormulaName & ")"
+                        comboCalcTotal.Properties.Items(gridviewTotals.FocusedRowHandle) = nTotal.Type & "(" & nTotal.FormulaName & ")"
                     End If
-                    nRow.Item("Type") = CType(comboboxTotalType, ComboBoxEdit).Text
+                    nRow.Item("Type") = comboboxTotalType.Text
                     nTotal.EvalType = comboTotEvalType.Text
                     Select Case nTotal.EvalType
                         Case "Change Of Field"
@@ -316,11 +316,11 @@ Partial Public Class frmReports2
                     ' name is already taken.
                     nColumn.ColumnName = "#" & GetTotalColumnName(nTotal)
                     nColumn.Caption = "#" & GetTotalColumnName(nTotal)
-                    nTotalReport = CType(arrReportTotals(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle), ReportTotal)
+                    nTotalReport = CType(arrReportTotals(gridviewTotals.FocusedRowHandle), ReportTotal)
                     ' Writing nTotal and nTotalReport back keeps the edit whether these are copies
                     ' or shared references.
                     nTotalReport.rTotal = nTotal
-                    arrReportTotals(CType(gridviewTotals, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle) = nTotalReport
+                    arrReportTotals(gridviewTotals.FocusedRowHandle) = nTotalReport
                     RefreshFieldList()
 
                 End If

@@ -179,7 +179,7 @@ Partial Public Class frmReports2
             End If
             If Not myOp.Field.Name = Nothing And Not blnhandled Then
                 blnhandled = True
-                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOp.Field.Name.ToString.Length)
+                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOp.Field.Name.Length)
                 myOp.Field = Nothing
             End If
             If Not myOp.myFormula.Formula.FormulaName Is Nothing And Not blnhandled Then

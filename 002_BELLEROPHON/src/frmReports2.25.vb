@@ -42,7 +42,7 @@ Partial Public Class frmReports2
             "JOIN agREPORTFORMULAE AS agREPORTFORMULAE_2 ON agREPORTTOTALS.iRESETFORMULA = agREPORTFORMULAE_2.SYSREPORTFORMULAE LEFT OUTER JOIN " & _
             "agREPORTFIELDS ON agREPORTTOTALS.SYSREPORTFIELDS = agREPORTFIELDS.SYSREPORTFIELDS ON agREPORTFORMULAE_1.SYSREPORTFORMULAE = agREPORTTOTALS.SYSREPORTFORMULAE " & _
             "WHERE agREPORTTOTALS.iREPORTID = " & _
-            CLng(Split(CStr(CType(myReport.Tag, String)), ",")(0)).ToString
+            CLng(Split(CType(myReport.Tag, String), ",")(0)).ToString
 
             rsTotals = New ADODB.Recordset
 
@@ -144,7 +144,7 @@ Partial Public Class frmReports2
             rsFormulas = New Recordset
             mySQLString = "SELECT * FROM agREPORTFORMULAE LEFT OUTER JOIN agREPORTS ON agREPORTFORMULAE.iREPORTID = agREPORTS.SYSREPORTS " & _
              "WHERE agREPORTS.SYSREPORTS=" & _
-             CLng(Split(CStr(CType(myReport.Tag, String)), ",")(0)).ToString
+             CLng(Split(CType(myReport.Tag, String), ",")(0)).ToString
             ' The closed recordset object is reopened for the formula query.
             rsTotals.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If rsTotals.RecordCount > 0 Then

@@ -104,7 +104,7 @@ Partial Public Class frmReports2
                         "agREPORTSUBSTATIC LEFT OUTER JOIN " & _
                         "agREPORTSUBS ON " & _
                         "agREPORTSUBSTATIC.SYSREPORTSUBS = agREPORTSUBS.SYSREPORTSUBS WHERE " & _
-                        "agREPORTSUBS.iPARENTREPORT=" & CStr(Split(CStr(myReport.Tag), ",")(0)).ToString & " AND agREPORTSUBS.sCONTROLNAME='" & s3GBCode.CheckString(myRepControl.Name) & "'"
+                        "agREPORTSUBS.iPARENTREPORT=" & Split(CStr(myReport.Tag), ",")(0) & " AND agREPORTSUBS.sCONTROLNAME='" & s3GBCode.CheckString(myRepControl.Name) & "'"
                 rsTemp.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 If rsTemp.RecordCount > 0 Then
                     Dim sString As String = ""
@@ -177,7 +177,7 @@ Partial Public Class frmReports2
             myStaticTable = New DataTable("Static")
             'clear combo
             comboCalcStatic.Properties.Items.Clear()
-            mySQLString = "SELECT * FROM agREPORTSTATIC WHERE SYSREPORTS=" & Split(CStr(myReport.Tag), ",")(0).ToString
+            mySQLString = "SELECT * FROM agREPORTSTATIC WHERE SYSREPORTS=" & Split(CStr(myReport.Tag), ",")(0)
             Dim daTemp2 As New OleDbDataAdapter(mySQLString, myDad.myOleConnection)
             daTemp2.Fill(myStaticTable)
             Dim myExtraColumn2 As New DataColumn

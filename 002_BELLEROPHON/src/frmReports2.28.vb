@@ -600,7 +600,7 @@ Partial Public Class frmReports2
             If Not designPanel.Report Is Nothing Then
                 ' The first comma-separated part of the report Tag is compared with SYSREPORTS.
                 ' This blocks removal of the report that is open in the designer.
-                If Not Split(designPanel.Report.Tag, ",")(0).ToString = myFocusedRow.Item("SYSREPORTS").ToString Then
+                If Not Split(designPanel.Report.Tag, ",")(0) = myFocusedRow.Item("SYSREPORTS").ToString Then
                     If cMsgBox("Yes", "No", "Permamently remove the selected report?", "Remove Report", False, False) = 1 Then
                         RemoveReport(CLng(myFocusedRow.Item("SYSREPORTS")))
                         ' The DataTable row is taken from the grid row handle, so sorting or

@@ -450,7 +450,7 @@ Partial Public Class frmReports2
                             tDoc.Statement.StatementName = sNewName
                         End If
                     End If
-                    arrFormulaeView(gridviewFormulae.FocusedRowHandle) = CType(tDoc, DocFormula)
+                    arrFormulaeView(gridviewFormulae.FocusedRowHandle) = tDoc
                     ' An ID of 0 means the formula has no entry to match in arrFormulae, so only
                     ' the view list and tables are updated.
                     If tDoc.ID <> 0 Then

@@ -304,9 +304,9 @@ Partial Public Class frmReports2
                         ' that does not parse throws, and the whole open ends at the generic error
                         ' message.
                         If myMum.GetColumnDataType(myRow("Table"), myRow("Act Field")) = "datetime" Then
-                            myRow2("Value") = Format(CDate(CStr(myParameter.sActValue)), cnstDTBINFORMAT & " HH:mm:ss").ToString
+                            myRow2("Value") = Format(CDate(myParameter.sActValue), cnstDTBINFORMAT & " HH:mm:ss").ToString
                         Else
-                            myRow2("Value") = CStr(myParameter.sActValue)
+                            myRow2("Value") = myParameter.sActValue
                         End If
 
                         ' The same ID ties the constraint row to its select row and to

@@ -84,7 +84,7 @@ Partial Public Class frmReports2
                 End If
                 ' Both tables get their base name as alias here; later copies of a table get
                 ' numbered aliases.
-                myFromString = myFromString & Split(linkCurr.sTable1, "_")(0).ToString & " AS " & strSource & strJoin & Split(linkCurr.sTable2, "_")(0).ToString & " AS " & strDest & " ON " & strSource & _
+                myFromString = myFromString & Split(linkCurr.sTable1, "_")(0) & " AS " & strSource & strJoin & Split(linkCurr.sTable2, "_")(0) & " AS " & strDest & " ON " & strSource & _
                     "." & linkCurr.sField1 & "=" & strDest & "." & linkCurr.sField2
 
                 arrFromTables.Add(strSource)
@@ -246,7 +246,7 @@ Partial Public Class frmReports2
                         If myFromString = " FROM " Then
                             myFromString = myFromString & linkCurr.sTable1
                         Else
-                            myFromString = myFromString & strJoin & Split(linkCurr.sTable1, "_")(0).ToString & " AS " & strSource & " ON " & strSource & _
+                            myFromString = myFromString & strJoin & Split(linkCurr.sTable1, "_")(0) & " AS " & strSource & " ON " & strSource & _
                              "." & linkCurr.sField1 & "=" & strPrevDest & "." & linkCurr.sField2
                         End If
                         arrFromTables.Add(strSource)
