@@ -214,7 +214,7 @@ Partial Public Class frmSalesOrdsNew
                 lReturnVal = GetID("sDEFWTOP", "s3ORDERINFO", "sORDERID=" & Me.iOrdNo)
                 sDefWTOp = lReturnVal.ToString
 
-                sNewText = CopyOrder(CStr(Me.iOrdNo), sDefRange, sDefCarc, sDefHandle, sDefDrawer, sDefWTOp, True)
+                sNewText = CopyOrder(Me.iOrdNo, sDefRange, sDefCarc, sDefHandle, sDefDrawer, sDefWTOp, True)
 
                 'Reduce Qty on original order by what you have just created on the new order
                 DeductConvItemQtys(sender.findform)
