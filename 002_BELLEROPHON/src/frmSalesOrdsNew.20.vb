@@ -27,7 +27,7 @@ Partial Public Class frmSalesOrdsNew
     Private Function AllItemsPublished() As String
         Dim rsCode As Recordset
         Dim myQ As String
-        Dim myWEW As String = ""
+        Dim sUnpublishedCodes As String = ""
 
         myQ = "SELECT s3ORDERDETAIL.sITEM, s3STOCKDESCRIPTION.sPUBLISH, s3ORDERDETAIL.sEXPLODED, s3STOCKDESCRIPTION.sOURCODE "
         myQ += "FROM s3ORDERDETAIL LEFT OUTER JOIN "
@@ -38,15 +38,15 @@ Partial Public Class frmSalesOrdsNew
         If rsCode.RecordCount > 0 Then
             rsCode.MoveFirst()
             Do Until rsCode.EOF
-                myWEW &= s3GBCode.FixNull(rsCode.Fields("sOURCODE").Value) & ","
+                sUnpublishedCodes &= s3GBCode.FixNull(rsCode.Fields("sOURCODE").Value) & ","
                 rsCode.MoveNext()
             Loop
         End If
         rsCode.Close()
-        If myWEW <> "" Then
-            myWEW = Mid(myWEW, 1, Len(myWEW) - 1)
+        If sUnpublishedCodes <> "" Then
+            sUnpublishedCodes = Mid(sUnpublishedCodes, 1, Len(sUnpublishedCodes) - 1)
         End If
-        AllItemsPublished = myWEW
+        AllItemsPublished = sUnpublishedCodes
     End Function
 
     Private Sub txtOrdStatus_ButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtOrdStatus.ButtonPressed

@@ -53,7 +53,7 @@ Partial Public Class frmSalesOrdsNew
         Dim sLastCollSetDate As Date = Nothing
         Dim sLastCollSetBaseDate As Date = Nothing
         Dim bCollSetDatePanel As Boolean = False
-        Dim iYassit As Integer = 0
+        Dim iNextPanelTop As Integer = 0
         Dim bScheduleItem As Boolean = False
         Dim iScheduledItems As Short = 0
         While Not myRS.EOF
@@ -85,7 +85,7 @@ Partial Public Class frmSalesOrdsNew
 
                         '// Create a panel to put everything else in
                         Dim myDatesPanel As New DevExpress.XtraEditors.PanelControl
-                        ' The first panel of a set is taller to fit the bold header label. iYassit
+                        ' The first panel of a set is taller to fit the bold header label. iNextPanelTop
                         ' stacks each panel under the one before.
                         If bCollSetDatePanel = False Then
                             myDatesPanel.Height = 34
@@ -94,8 +94,8 @@ Partial Public Class frmSalesOrdsNew
                         End If
 
                         myDatesPanel.Width = myCollSetForm.Width - 50
-                        myDatesPanel.Top = iYassit
-                        iYassit = iYassit + myDatesPanel.Height
+                        myDatesPanel.Top = iNextPanelTop
+                        iNextPanelTop = iNextPanelTop + myDatesPanel.Height
                         myDatesPanel.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
                         myDatesPanel.TabIndex = iRowCount
 

@@ -158,22 +158,22 @@ Partial Public Class frmSalesOrdsNew
         ITEMID = GetID("SSTOCKID", "S3STOCKDESCRIPTION", "SOURCODE = '" & txtItem.Text.Replace("'", "''") & "'")
 
         Dim sFreeStockIDs As String = ""
-        Dim htspel As String = ""
+        Dim sRangeNameFilter As String = ""
         ' Popup and default lookups ignore the item, so their list is not narrowed to one stock
         ' code.
         If bPopup = True Then
             ITEMID = 0
-            htspel = tbRangeCopy.Text
+            sRangeNameFilter = tbRangeCopy.Text
         ElseIf bDefault = True Then
             ITEMID = 0
-            htspel = txtDefRange.Text
+            sRangeNameFilter = txtDefRange.Text
         Else
-            htspel = txtItemRange.Text
+            sRangeNameFilter = txtItemRange.Text
         End If
 
         ' A stock lookup ignores any typed range name.
         If bStockLookup = True Then
-            htspel = ""
+            sRangeNameFilter = ""
         End If
 
         ORDID = 0
@@ -270,9 +270,9 @@ Partial Public Class frmSalesOrdsNew
                 End If
             End If
 
-            If htspel <> "" Then
-                sOR2 &= " AND s3RANGES.rRANGENAME LIKE '%" & CheckString(htspel) & "%'"
-                sOR &= " AND s3RANGES_1.rRANGENAME LIKE '%" & CheckString(htspel) & "%' "
+            If sRangeNameFilter <> "" Then
+                sOR2 &= " AND s3RANGES.rRANGENAME LIKE '%" & CheckString(sRangeNameFilter) & "%'"
+                sOR &= " AND s3RANGES_1.rRANGENAME LIKE '%" & CheckString(sRangeNameFilter) & "%' "
                 bTF = True
             End If
 
@@ -359,8 +359,8 @@ Partial Public Class frmSalesOrdsNew
                 'This line is to overwrite the incorrect 
                 'filtering which was happening.
                 '*******************************************************
-                If htspel <> "" Then
-                    oRange.CommandText &= " AND RRANGENAME LIKE '%" & CheckString(htspel) & "%'"
+                If sRangeNameFilter <> "" Then
+                    oRange.CommandText &= " AND RRANGENAME LIKE '%" & CheckString(sRangeNameFilter) & "%'"
                 End If
                 '*******************************************************
 
