@@ -65,7 +65,7 @@ Partial Public Class frmReports2
                         Dim myOperation As Operation
                         Dim sTempFormulaVal As String
                         Dim sTempPreFormula As String
-                        Dim sTum As String
+                        Dim sFormulaColumnName As String
                         Dim bEval As Boolean
                         Dim myIfStatement As IfStatement
                         Dim condPos As Integer
@@ -414,14 +414,14 @@ Partial Public Class frmReports2
                                     ' "*False" appended for hidden formulas. An empty result is
                                     ' stored as DBNull.
                                     tempDocFormula.Value = SolveStringBrackets(sTempFormula).ToString
-                                    sTum = tempDocFormula.Formula.FormulaName
+                                    sFormulaColumnName = tempDocFormula.Formula.FormulaName
                                     If tempDocFormula.Visible = False Then
-                                        sTum = sTum & "*False"
+                                        sFormulaColumnName = sFormulaColumnName & "*False"
                                     End If
                                     If tempDocFormula.Value = "" Then
-                                        FormulaRows("*" & sTum) = DBNull.Value
+                                        FormulaRows("*" & sFormulaColumnName) = DBNull.Value
                                     Else
-                                        FormulaRows("*" & sTum) = tempDocFormula.Value
+                                        FormulaRows("*" & sFormulaColumnName) = tempDocFormula.Value
                                     End If
                                     ' If no formulaname then its an ifstatement
                                 Else
@@ -596,14 +596,14 @@ Partial Public Class frmReports2
                                     ' When no condition matched and the ELSE is empty, the result
                                     ' is "" and the column receives DBNull.
                                     tempDocFormula.Value = sEqual
-                                    sTum = tempDocFormula.Statement.StatementName
+                                    sFormulaColumnName = tempDocFormula.Statement.StatementName
                                     If tempDocFormula.Visible = False Then
-                                        sTum = sTum & "*False"
+                                        sFormulaColumnName = sFormulaColumnName & "*False"
                                     End If
                                     If tempDocFormula.Value = "" Then
-                                        FormulaRows("*" & sTum) = DBNull.Value
+                                        FormulaRows("*" & sFormulaColumnName) = DBNull.Value
                                     Else
-                                        FormulaRows("*" & sTum) = tempDocFormula.Value
+                                        FormulaRows("*" & sFormulaColumnName) = tempDocFormula.Value
                                     End If
                                 End If
                                 arrTotForm(p) = tempDocFormula
