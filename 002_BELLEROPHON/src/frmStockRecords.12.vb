@@ -263,7 +263,7 @@ Partial Public Class frmStockRecords
                     ' Two decimals with a pound sign, e.g. 12.5 becomes "£12.50".
                     cost = Format(s3GBCode.FixNullDbl(myRS.Fields("sCOST").Value), "0.00")
 
-                    myListViewItem.SubItems.Add("£" & cost.ToString)
+                    myListViewItem.SubItems.Add("£" & cost)
 
                     myListViewItem.SubItems.Add(s3GBCode.FixNull(myRS.Fields("cCODE").Value))
                     lvColours.Items.Add(myListViewItem)

@@ -131,14 +131,14 @@ Partial Public Class frmStockRecords
                     UpdateData("s3STOCKSUPPLIERS", "sREQQTY", "SYSID =" & lblSuppPriceID.Text, lReqQty.Text)
                     GetStockSuppliersInfo(lvSupplierPrices, lvRanges.SelectedItems(0).SubItems(3).Text, lvSupps.SelectedItems(0).SubItems(2).Text)
                 Case ("lcMax")
-                    UpdateData("s3STOCKLEVELS", "sMAXLEVEL", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcMax.Text)
+                    UpdateData("s3STOCKLEVELS", "sMAXLEVEL", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcMax.Text)
                 Case ("lcMin")
-                    UpdateData("s3STOCKLEVELS", "sMINLEVEL", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcMin.Text)
+                    UpdateData("s3STOCKLEVELS", "sMINLEVEL", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcMin.Text)
                 Case ("lcCurr")
 
                     If myDad.SecClear >= 8 Then
                         If s3GBCode.cMsgBox("Yes", "No", "Current location level will be adjusted to reflect change.", "Do you wish to continue?", False, False) = 1 Then
-                            UpdateData("s3STOCKLEVELS", "sCURRENT", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcCurr.Text)
+                            UpdateData("s3STOCKLEVELS", "sCURRENT", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcCurr.Text)
                             iCurrentLevel = Val(S)
                             iNewcurr = Val(EditBox.Text)
                             iNewLoc = Val(lLocLev.Text) + (iNewcurr - iCurrentLevel)
@@ -156,7 +156,7 @@ Partial Public Class frmStockRecords
                     End If
                 Case ("lcAllo")
                     If myDad.SecClear >= 8 Then
-                        UpdateData("s3STOCKLEVELS", "sALLOCATED", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcAllo.Text)
+                        UpdateData("s3STOCKLEVELS", "sALLOCATED", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcAllo.Text)
                         UpdateColourCurrentLevel()
                     Else
                         lUpdateLabel.Text = S
@@ -164,7 +164,7 @@ Partial Public Class frmStockRecords
                     End If
                 Case ("lcUnAlloc")
                     If myDad.SecClear >= 8 Then
-                        UpdateData("s3STOCKLEVELS", "sUNALLOCATED", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcUnAlloc.Text)
+                        UpdateData("s3STOCKLEVELS", "sUNALLOCATED", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcUnAlloc.Text)
                         UpdateColourCurrentLevel()
                     Else
                         lUpdateLabel.Text = S
@@ -173,7 +173,7 @@ Partial Public Class frmStockRecords
 
                 Case ("lcOnOrd")
                     If myDad.SecClear >= 8 Then
-                        UpdateData("s3STOCKLEVELS", "sONORDER", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text.ToString & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcOnOrd.Text)
+                        UpdateData("s3STOCKLEVELS", "sONORDER", "sCOLOURID =" & lvColours.Items(lvColours.SelectedItems(0).Index).SubItems(1).Text & " AND sSTOCKID=" & iStockSYSCODE.ToString, lcOnOrd.Text)
                         UpdateColourCurrentLevel()
                     Else
                         lUpdateLabel.Text = S
@@ -185,15 +185,15 @@ Partial Public Class frmStockRecords
 
                 Case ("lrMax")
 
-                    CheckAndUpdate("sMAX", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrMax.Text)
+                    CheckAndUpdate("sMAX", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrMax.Text)
                 Case ("lrMin")
 
-                    CheckAndUpdate("sMIN", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrMin.Text)
+                    CheckAndUpdate("sMIN", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrMin.Text)
                 Case ("lrCur")
 
                     If myDad.SecClear >= 8 Then
                         If s3GBCode.cMsgBox("Yes", "No", "Current location level will be adjusted to reflect change.", "Do you wish to continue?", False, False) = 1 Then
-                            CheckAndUpdate("sCURRENT", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrCur.Text)
+                            CheckAndUpdate("sCURRENT", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrCur.Text)
                             iRangeCurrentLevel = Val(S)
                             iNewRangeCurrentLevel = Val(EditBox.Text)
                             iNewRangeLoc = Val(lrLocLev.Text) + (iNewRangeCurrentLevel - iRangeCurrentLevel)
@@ -210,7 +210,7 @@ Partial Public Class frmStockRecords
                     End If
                 Case ("lrAlloc")
                     If myDad.SecClear >= 8 Then
-                        CheckAndUpdate("sALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrAlloc.Text)
+                        CheckAndUpdate("sALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrAlloc.Text)
                         UpdateRangeCurrentLevel()
                     Else
                         lUpdateLabel.Text = S
@@ -218,7 +218,7 @@ Partial Public Class frmStockRecords
                     End If
                 Case ("lrUnAlloc")
                     If myDad.SecClear >= 8 Then
-                        CheckAndUpdate("sUNALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrUnAlloc.Text)
+                        CheckAndUpdate("sUNALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrUnAlloc.Text)
                         UpdateRangeCurrentLevel()
                     Else
                         lUpdateLabel.Text = S
@@ -226,7 +226,7 @@ Partial Public Class frmStockRecords
                     End If
                 Case ("lrOnOrd")
                     If myDad.SecClear >= 8 Then
-                        CheckAndUpdate("sONORDER", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrOnOrd.Text)
+                        CheckAndUpdate("sONORDER", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrOnOrd.Text)
                         UpdateRangeCurrentLevel()
                     Else
                         lUpdateLabel.Text = S

@@ -156,7 +156,7 @@ Partial Public Class frmStockRecords
             If pRs.RecordCount > 0 Then
                 lNewLevel = CInt(FixNullInt(pRs.Fields("CURRLEVEL").Value))
                 If lNewLevel >= 0 Then
-                    CheckAndUpdate("sCURRENT", lvRangeLevels.SelectedItems(0).SubItems(2).Text.ToString, iStockSYSCODE.ToString, CStr(lNewLevel))
+                    CheckAndUpdate("sCURRENT", lvRangeLevels.SelectedItems(0).SubItems(2).Text, iStockSYSCODE.ToString, CStr(lNewLevel))
 
                     lrCur.Text = CStr(lNewLevel)
                     lrAvail.Text = CStr(lNewLevel - CDbl(lrAlloc.Text))
@@ -397,7 +397,7 @@ Partial Public Class frmStockRecords
         Do While (Not ppp.EOF)
 
             newx = GetNewSeed(myDad).ToString
-            nn = "UPDATE s3STOCKLEVELS SET sLOCATION=" & newx.ToString & " WHERE  sSTOCKID=" & ppp.Fields("sSTOCKID").Value.ToString & " AND sCOLOURID=" & ppp.Fields("sCOLOURID").Value.ToString
+            nn = "UPDATE s3STOCKLEVELS SET sLOCATION=" & newx & " WHERE  sSTOCKID=" & ppp.Fields("sSTOCKID").Value.ToString & " AND sCOLOURID=" & ppp.Fields("sCOLOURID").Value.ToString
             myCmd.Connection = myDad.myOleConnection
             myCmd.CommandText = nn
             Try
@@ -406,7 +406,7 @@ Partial Public Class frmStockRecords
                 MsgBox("Error in update StockLEVELS" & ex.ToString)
             End Try
 
-            nn = "INSERT INTO s3STOCKLOCLEVEL (SYSID,sSTOCKID,sCOLOURID,sLOCATIONID,sNOATLOCATION) VALUES (" & newx.ToString & "," & ppp.Fields("sSTOCKID").Value.ToString & "," & ppp.Fields("sCOLOURID").Value.ToString & "," & GetDefaultLOC().ToString & "," & ppp.Fields("sCURRENT").Value.ToString & ")"
+            nn = "INSERT INTO s3STOCKLOCLEVEL (SYSID,sSTOCKID,sCOLOURID,sLOCATIONID,sNOATLOCATION) VALUES (" & newx & "," & ppp.Fields("sSTOCKID").Value.ToString & "," & ppp.Fields("sCOLOURID").Value.ToString & "," & GetDefaultLOC().ToString & "," & ppp.Fields("sCURRENT").Value.ToString & ")"
             myCmd.Connection = myDad.myOleConnection
             myCmd.CommandText = nn
             Try

@@ -232,7 +232,7 @@ Partial Public Class frmStockRecords
                                 bSomeDone = True
                                 iNewID = GetNewSeed(myDad)
                                 myID1 = iNewID.ToString
-                                myCommand.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & myID1.ToString & "," & sRs.Fields("sLISTPRICE").Value.ToString & "," & iStockSYSCODE.ToString & "," & sRs.Fields("sRANGEID").Value.ToString & "," & sRs.Fields("sLEADTIME").Value.ToString & ")"
+                                myCommand.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & myID1 & "," & sRs.Fields("sLISTPRICE").Value.ToString & "," & iStockSYSCODE.ToString & "," & sRs.Fields("sRANGEID").Value.ToString & "," & sRs.Fields("sLEADTIME").Value.ToString & ")"
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
 
@@ -278,7 +278,7 @@ Partial Public Class frmStockRecords
                                         iNewID = GetNewSeed(myDad)
                                         myID2 = iNewID.ToString
 
-                                        myNCommand.CommandText = "INSERT INTO s3STOCKSUPPLIERS (SYSID,sSUPPLIERID,sSUPPCODE,sSUPPDESC,sRETAILCOST,sCOMMCOST,sLEADTIME,sDATEOFCOST,sRANGECOSTID,sMINORDQTY,sPACKSIZE,sPACKTYPE,sREQQTY) VALUES (" & myID2.ToString & "," & sSs.Fields("sSUPPLIERID").Value.ToString & ",'" & myMiscID & "','" & myDescID & "'," & sSs.Fields("sRETAILCOST").Value.ToString & "," & sSs.Fields("sCOMMCOST").Value.ToString & "," & sSs.Fields("sLEADTIME").Value.ToString & ",'" & Format(sSs.Fields("sDATEOFCOST").Value, "MM/dd/yyyy") & "'," & myID1.ToString & "," & FixNullInt(sSs.Fields("sMINORDQTY").Value).ToString & "," & FixNullInt(sSs.Fields("sPACKSIZE").Value).ToString & "," & FixNullInt(sSs.Fields("sPACKTYPE").Value).ToString & "," & FixNullInt(sSs.Fields("sREQQTY").Value).ToString & ")"
+                                        myNCommand.CommandText = "INSERT INTO s3STOCKSUPPLIERS (SYSID,sSUPPLIERID,sSUPPCODE,sSUPPDESC,sRETAILCOST,sCOMMCOST,sLEADTIME,sDATEOFCOST,sRANGECOSTID,sMINORDQTY,sPACKSIZE,sPACKTYPE,sREQQTY) VALUES (" & myID2 & "," & sSs.Fields("sSUPPLIERID").Value.ToString & ",'" & myMiscID & "','" & myDescID & "'," & sSs.Fields("sRETAILCOST").Value.ToString & "," & sSs.Fields("sCOMMCOST").Value.ToString & "," & sSs.Fields("sLEADTIME").Value.ToString & ",'" & Format(sSs.Fields("sDATEOFCOST").Value, "MM/dd/yyyy") & "'," & myID1 & "," & FixNullInt(sSs.Fields("sMINORDQTY").Value).ToString & "," & FixNullInt(sSs.Fields("sPACKSIZE").Value).ToString & "," & FixNullInt(sSs.Fields("sPACKTYPE").Value).ToString & "," & FixNullInt(sSs.Fields("sREQQTY").Value).ToString & ")"
                                         myNCommand.Connection = myDad.myOleConnection
                                         myNCommand.ExecuteScalar()
                                         myNCommand.Dispose()

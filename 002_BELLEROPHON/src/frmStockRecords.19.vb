@@ -232,7 +232,7 @@ Partial Public Class frmStockRecords
         Dim insertNewItemText As String
         Dim NewID As String = s3GBCode.GetNewSeed(myDad).ToString
         insertNewItemText = "INSERT INTO s3STOCKDESCRIPTION (SYSID,sDESCRIPTION,sSHORTDESC,sSTockType,sOURCODE,sSTOCKID,sINGUIDE,sMADEIN,sTAGGED,sPUBLISH,sSOLDBY) VALUES ("
-        insertNewItemText = insertNewItemText & NewID.ToString & ",?,?," & GetSYSIDfromTEXT("s3STOCKTYPES", "sTYPECODE", "1").ToString & _
+        insertNewItemText = insertNewItemText & NewID & ",?,?," & GetSYSIDfromTEXT("s3STOCKTYPES", "sTYPECODE", "1").ToString & _
             ",'" & s3GBCode.CheckString(sOURCODE) & "'," & MainCode.ToString & ",0,0,0,0,'E')"
         insertNewItem.Connection = myDad.myOleConnection
         insertNewItem.CommandText = insertNewItemText
@@ -252,7 +252,7 @@ Partial Public Class frmStockRecords
         Try
             Dim NewID As String = s3GBCode.GetNewSeed(myDad).ToString
             insertNewItemText = "INSERT INTO s3STOCKLEVELS (SYSID,sSTOCKID,sCOLOURID,sMAXLEVEL,sMINLEVEL,sALLOCATED,sCURRENT,sONORDER,sUNALLOCATED) VALUES ("
-            insertNewItemText = insertNewItemText & NewID.ToString & "," & MainCode.ToString & "," & ColId.ToString & ",250,0,0,0,0,0)"
+            insertNewItemText = insertNewItemText & NewID & "," & MainCode.ToString & "," & ColId.ToString & ",250,0,0,0,0,0)"
             insertNewItem.Connection = myDad.myOleConnection
             insertNewItem.CommandText = insertNewItemText
             Try
@@ -271,7 +271,7 @@ Partial Public Class frmStockRecords
         Try
             Dim NewID As String = s3GBCode.GetNewSeed(myDad).ToString
             insertNewItemText = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER,sUNALLOCATED) VALUES ("
-            insertNewItemText = insertNewItemText & NewID.ToString & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,1,0,0,0)"
+            insertNewItemText = insertNewItemText & NewID & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,1,0,0,0)"
             insertNewItem.Connection = myDad.myOleConnection
             insertNewItem.CommandText = insertNewItemText
             Try
@@ -289,7 +289,7 @@ Partial Public Class frmStockRecords
         Dim insertNewItemText As String
         Dim NewID As String = s3GBCode.GetNewSeed(myDad).ToString
         insertNewItemText = "INSERT INTO s3BILLOFMATERIALS (SYSID,bSTOCKID,bCHILD,bQTY,bHANDING) VALUES ("
-        insertNewItemText = insertNewItemText & NewID.ToString & "," & MainCode.ToString & "," & ChildCode.ToString & ",1," & GetSYSIDfromTEXT("s3ORDERHANDING", "hCODE", "U").ToString & ")"
+        insertNewItemText = insertNewItemText & NewID & "," & MainCode.ToString & "," & ChildCode.ToString & ",1," & GetSYSIDfromTEXT("s3ORDERHANDING", "hCODE", "U").ToString & ")"
         insertNewItem.Connection = myDad.myOleConnection
         insertNewItem.CommandText = insertNewItemText
         Try
@@ -331,7 +331,7 @@ Partial Public Class frmStockRecords
             While Not rs.EOF
                 Dim NewID As String = s3GBCode.GetNewSeed(myDad).ToString
                 insertNewItemText = "INSERT INTO s3STOCKCOLOURS (SYSID,sSTOCKID,sCOLOURID) VALUES ("
-                insertNewItemText = insertNewItemText & NewID.ToString & "," & MainCode.ToString & "," & rs.Fields("sCOLOURID").Value.ToString & ")"
+                insertNewItemText = insertNewItemText & NewID & "," & MainCode.ToString & "," & rs.Fields("sCOLOURID").Value.ToString & ")"
                 insertNewItem.Connection = myDad.myOleConnection
                 insertNewItem.CommandText = insertNewItemText
                 Try
@@ -382,10 +382,10 @@ Partial Public Class frmStockRecords
                 insertNewItemText = insertNewItemText & "sLEADTIME"
 
                 insertNewItemText = insertNewItemText & ") VALUES ("
-                insertNewItemText = insertNewItemText & iNewSYSID.ToString & ","
+                insertNewItemText = insertNewItemText & iNewSYSID & ","
                 insertNewItemText = insertNewItemText & MainCode.ToString & ","
                 insertNewItemText = insertNewItemText & rs.Fields("SYSID").Value.ToString & ","
-                insertNewItemText = insertNewItemText & dPRICE.ToString & ","
+                insertNewItemText = insertNewItemText & dPRICE & ","
                 insertNewItemText = insertNewItemText & "10"
                 insertNewItemText = insertNewItemText & ")"
 

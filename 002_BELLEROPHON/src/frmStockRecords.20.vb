@@ -51,7 +51,7 @@ Partial Public Class frmStockRecords
         strSQLGroup = strSQLGroup & "sHANDING"
 
         strSQLGroup = strSQLGroup & ") VALUES ("
-        strSQLGroup = strSQLGroup & iNewSeed.ToString & ","
+        strSQLGroup = strSQLGroup & iNewSeed & ","
         strSQLGroup = strSQLGroup & MainCode.ToString & ","
         strSQLGroup = strSQLGroup & FixNum(sx) & ","
         strSQLGroup = strSQLGroup & FixNum(sy) & ","

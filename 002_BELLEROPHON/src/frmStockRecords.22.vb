@@ -109,7 +109,7 @@ Partial Public Class frmStockRecords
                     Dim sTime As String = Format(Now, "HH:mm:ss")
 
                     'end modification
-                    sSQL = "INSERT INTO s3STOCKMASTER (SYSID,sKBBTYPE,sDESCRIPTION,sSTRUCTURE,sCOLOURS,sLOCATION,sRANGES,sCOSTING,sSUPPLIER,sROUTE,sUSERADD,sDATEADD,sTIMEADD,sUSERMOD,sDATEMOD,sTIMEMOD,sC1,sC2,sC3,sC4,sC5,sC6,sC7,sC8) VALUES (" & sNewNumber.ToString & "," & ADDKBBTYPE("K").ToString() & "," & ADDDESCRIPTION(sNewNumber, tbNewItem.Text, "new item", "new item").ToString() & "," & ADDStructure(sNewNumber, 0, 0, 0).ToString() & ",1,1,1,1,1,1,'" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','False','False','False','False','False','False','False','False')"
+                    sSQL = "INSERT INTO s3STOCKMASTER (SYSID,sKBBTYPE,sDESCRIPTION,sSTRUCTURE,sCOLOURS,sLOCATION,sRANGES,sCOSTING,sSUPPLIER,sROUTE,sUSERADD,sDATEADD,sTIMEADD,sUSERMOD,sDATEMOD,sTIMEMOD,sC1,sC2,sC3,sC4,sC5,sC6,sC7,sC8) VALUES (" & sNewNumber & "," & ADDKBBTYPE("K").ToString() & "," & ADDDESCRIPTION(sNewNumber, tbNewItem.Text, "new item", "new item").ToString() & "," & ADDStructure(sNewNumber, 0, 0, 0).ToString() & ",1,1,1,1,1,1,'" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','False','False','False','False','False','False','False','False')"
                     myInsertQuery.Connection = myDad.myOleConnection
                     myInsertQuery.CommandText = sSQL
                     Try
@@ -221,7 +221,7 @@ Partial Public Class frmStockRecords
                 End Try
 
                 'Insert the rest into the stock master
-                sSQL = "INSERT INTO s3STOCKMASTER (SYSID,sKBBTYPE,sDESCRIPTION,sSTRUCTURE,sCOLOURS,sLOCATION,sRANGES,sCOSTING,sSUPPLIER,sROUTE,sUSERADD,sDATEADD,sTIMEADD,sUSERMOD,sDATEMOD,sTIMEMOD) VALUES (" & sNewNumber.ToString & "," & ADDKBBTYPE("K").ToString() & "," & iStockCode.ToString() & "," & iNewStructure.ToString() & "," & ADDCOLOURS(sNewNumber).ToString() & ",1," & ADDRANGE(sNewNumber, cnstDefCustCode) & ",1,1,1,'" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','" & lngUserID.ToString & "','" & sDate & "','" & sTime & "')"
+                sSQL = "INSERT INTO s3STOCKMASTER (SYSID,sKBBTYPE,sDESCRIPTION,sSTRUCTURE,sCOLOURS,sLOCATION,sRANGES,sCOSTING,sSUPPLIER,sROUTE,sUSERADD,sDATEADD,sTIMEADD,sUSERMOD,sDATEMOD,sTIMEMOD) VALUES (" & sNewNumber & "," & ADDKBBTYPE("K").ToString() & "," & iStockCode.ToString() & "," & iNewStructure.ToString() & "," & ADDCOLOURS(sNewNumber).ToString() & ",1," & ADDRANGE(sNewNumber, cnstDefCustCode) & ",1,1,1,'" & lngUserID.ToString & "','" & sDate & "','" & sTime & "','" & lngUserID.ToString & "','" & sDate & "','" & sTime & "')"
                 myInsertQuery.Connection = myDad.myOleConnection
                 myInsertQuery.CommandText = sSQL
                 Try
@@ -255,7 +255,7 @@ Partial Public Class frmStockRecords
                         ' stock SYSID, and is stamped with the import time. When no stage
                         ' matches, iStage stays 0 and no routing row is inserted.
                         If iStage <> 0 Then
-                            sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" & sNewNumber.ToString & "," & iStage.ToString & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString() & ")"
+                            sSQL = "INSERT INTO s3STOCKROUTING (sSTOCKID, sSTAGE, sTIME, SYSID) VALUES(" & sNewNumber & "," & iStage.ToString & ",'" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "'," & GetNewSeed(myDad).ToString() & ")"
                             myCommand.CommandText = sSQL
                             Try
                                 myCommand.ExecuteNonQuery()

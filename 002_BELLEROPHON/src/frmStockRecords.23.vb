@@ -119,7 +119,7 @@ Partial Public Class frmStockRecords
         ' range helpers. Those helpers run while the string is built, before the insert. The add
         ' and modify stamps get the same user, date and time.
         lOCUR = "INSERT INTO s3STOCKMASTER (SYSID,sKBBTYPE,sDESCRIPTION,sSTRUCTURE,sCOLOURS,sLOCATION,sRANGES,sCOSTING,sSUPPLIER,sROUTE,sUSERADD,sDATEADD,sTIMEADD,sUSERMOD,sDATEMOD,sTIMEMOD) VALUES (" & _
-            sCODE.ToString & "," & _
+            sCODE & "," & _
             ADDKBBTYPE("K").ToString & "," & _
             lSYSDESC.ToString & "," & _
             lSTRUCTURE.ToString & "," & _

@@ -168,7 +168,7 @@ Partial Public Class frmStockRecords
                         myStockColoursSYSID = s3GBCode.GetNewSeed(myDad).ToString
                         'Stock Colours
                         myCopyStockRec = ("INSERT INTO s3STOCKCOLOURS SELECT ")
-                        myCopyStockRec &= myStockColoursSYSID.ToString & ","              'SYSID
+                        myCopyStockRec &= myStockColoursSYSID & ","              'SYSID
                         myCopyStockRec &= "sCOLOURID,"     'ID
                         myCopyStockRec &= myNewID & ","         'sSTOCKID
                         myCopyStockRec &= "sCOST, " 'sCOST

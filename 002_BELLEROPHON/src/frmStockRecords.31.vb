@@ -341,7 +341,7 @@ Partial Public Class frmStockRecords
                                         If myList = "" Then
                                             myList = "0"
                                         End If
-                                        AddRangeInfoToProd(myList.ToString, rsTest.Fields("sSTOCKID").Value.ToString, gvRanges.GetRowCellValue(i, "ID").ToString, "0", rsTest.Fields("sMADEIN").Value, rsTest.Fields("sOURCODE").Value, rsTest.Fields("sSHORTDESC").Value)
+                                        AddRangeInfoToProd(myList, rsTest.Fields("sSTOCKID").Value.ToString, gvRanges.GetRowCellValue(i, "ID").ToString, "0", rsTest.Fields("sMADEIN").Value, rsTest.Fields("sOURCODE").Value, rsTest.Fields("sSHORTDESC").Value)
                                     End If
                                 Else
                                     DeleteRangeInfoFromProd(rsTest.Fields("sSTOCKID").Value.ToString, gvRanges.GetRowCellValue(i, "ID").ToString)

@@ -140,7 +140,7 @@ Partial Public Class frmStockRecords
                                 Try
                                     sListPrice = FixNull(gvRanges.GetRowCellValue(iRangeRowCount, "List Price"))
                                     If sListPrice = "" Then sListPrice = "0"
-                                    AddRangeInfoToProd(sListPrice.ToString, lProdID.ToString, gvRanges.GetRowCellValue(iRangeRowCount, "ID").ToString, "0", bMadeIn, sCode, sDesc)
+                                    AddRangeInfoToProd(sListPrice, lProdID.ToString, gvRanges.GetRowCellValue(iRangeRowCount, "ID").ToString, "0", bMadeIn, sCode, sDesc)
                                     gvRangeFile.SetRowCellValue(icount, "Status", "Ranges Added.")
                                 Catch ex As Exception
                                     gvRangeFile.SetRowCellValue(icount, "Status", "Copy Error.")
