@@ -414,7 +414,7 @@ Partial Public Class frmStockRecordsNew
                                 ' A null or empty list price is copied as zero rather than failing
                                 ' the row.
                                 If strPrice = "" Then strPrice = "0"
-                                AddRangeInfoToProd(strPrice.ToString, lngStockID.ToString, CStr(iRangeID), "0", bMadeIn, strCode, strDesc)
+                                AddRangeInfoToProd(strPrice, lngStockID.ToString, CStr(iRangeID), "0", bMadeIn, strCode, strDesc)
                                 ' Status is overwritten for each ticked range, so the row ends up
                                 ' showing the result of the last range processed.
                                 repForRangesCopyByFileGrid.View.SetRowCellValue(iRow, "Status", If(CheckRangeExists(lngStockID.ToString, CStr(iRangeID)), "Ranges Added.", "Copy Error."))

@@ -80,7 +80,7 @@ Partial Public Class frmStockRecordsNew
                                     If CheckRangeExists(rsProds("sSTOCKID").Value.ToString, iRangeID) = False Then
                                         sListPrice = FixNull(grdViewRangesPopup.GetRowCellValue(iCount, "List Price"))
                                         If sListPrice = "" Then sListPrice = "0"
-                                        AddRangeInfoToProd(sListPrice.ToString, rsProds("sSTOCKID").Value.ToString, iRangeID, "0", rsProds("sMADEIN").Value, rsProds("sOURCODE").Value, rsProds("sSHORTDESC").Value)
+                                        AddRangeInfoToProd(sListPrice, rsProds("sSTOCKID").Value.ToString, iRangeID, "0", rsProds("sMADEIN").Value, rsProds("sOURCODE").Value, rsProds("sSHORTDESC").Value)
                                         If CheckRangeExists(rsProds("sSTOCKID").Value.ToString, iRangeID) = True Then
                                             sOLIST &= rsProds("sOURCODE").Value.ToString & ","
                                         End If
