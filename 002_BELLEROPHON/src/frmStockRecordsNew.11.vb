@@ -161,9 +161,8 @@ Partial Public Class frmStockRecordsNew
     End Sub
 
     Private Function CheckRangeUsed(ByVal myStockID As String, ByVal myRangeID As String, ByVal myRangeSYSID As String) As String
-        Dim myCode As String = ""
 
-        Return myCode
+        Return ""
     End Function
 
     Private Function CheckRangeExists(ByVal myStockID As String, ByVal myRangeID As String) As Boolean
