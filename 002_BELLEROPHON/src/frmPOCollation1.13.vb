@@ -63,8 +63,7 @@ Partial Public Class frmPOCollation1
 
     End Sub
     Private Function ShowLookUp(ByVal mySQL As String, ByVal myColumns As String, ByVal myListView As ListView, ByVal mySumListView As ListView) As String
-        Dim myRetVal As String = ""
-        Return myRetVal
+        Return ""
     End Function
     Private Sub ShowCommLookUp1(ByVal mySQL As String, ByVal myColumns As String, ByVal myListView As ListView, ByVal mySumListView As ListView)
         Cursor.Current = Cursors.WaitCursor
@@ -118,12 +117,10 @@ Partial Public Class frmPOCollation1
         End If
     End Sub
     Private Function ShowCommLookUp(ByVal mySQL As String, ByVal myColumns As String, ByVal myListView As ListView, ByVal mySumListView As ListView) As String
-        Dim myRetVal As String = ""
-        Return myRetVal
+        Return ""
     End Function
     Private Function ShowRetLookUp(ByVal mySQL As String, ByVal myColumns As String, ByVal myListView As ListView, ByVal mySumListView As ListView) As String
-        Dim myRetVal As String = ""
-        Return myRetVal
+        Return ""
     End Function
     Private Sub UpdateData(ByVal myTable As String, ByVal mySetField As String, ByVal mySetVal As String, ByVal myWhere As String)
         Dim mySQL As String = "UPDATE " & myTable & " SET " & mySetField & "=" & mySetVal & " WHERE " & myWhere
