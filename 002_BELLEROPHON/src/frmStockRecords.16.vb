@@ -375,40 +375,40 @@ Partial Public Class frmStockRecords
         End Try
 
 
-        Dim ppp As New Recordset
-        Dim nn As String
-        Dim newx As String
+        Dim levelsRs As New Recordset
+        Dim sSQL As String
+        Dim newID As String
         Dim myCmd As OleDb.OleDbCommand
         myCmd = New OleDb.OleDbCommand
 
-        nn = "SELECT * FROM s3STOCKLEVELS WHERE sSTOCKID=" & myStock.ToString
+        sSQL = "SELECT * FROM s3STOCKLEVELS WHERE sSTOCKID=" & myStock.ToString
 
-        ppp.Open(nn, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
+        levelsRs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset)
 
-        If Not ppp.EOF Then ppp.MoveFirst()
+        If Not levelsRs.EOF Then levelsRs.MoveFirst()
 
 
         If nodo = False Then
             ProgressBar1.Minimum = 0
-            ProgressBar1.Maximum = ppp.RecordCount
+            ProgressBar1.Maximum = levelsRs.RecordCount
             ProgressBar1.Value = 0
 
         End If
-        Do While (Not ppp.EOF)
+        Do While (Not levelsRs.EOF)
 
-            newx = GetNewSeed(myDad).ToString
-            nn = "UPDATE s3STOCKLEVELS SET sLOCATION=" & newx & " WHERE  sSTOCKID=" & ppp.Fields("sSTOCKID").Value.ToString & " AND sCOLOURID=" & ppp.Fields("sCOLOURID").Value.ToString
+            newID = GetNewSeed(myDad).ToString
+            sSQL = "UPDATE s3STOCKLEVELS SET sLOCATION=" & newID & " WHERE  sSTOCKID=" & levelsRs.Fields("sSTOCKID").Value.ToString & " AND sCOLOURID=" & levelsRs.Fields("sCOLOURID").Value.ToString
             myCmd.Connection = myDad.myOleConnection
-            myCmd.CommandText = nn
+            myCmd.CommandText = sSQL
             Try
                 myCmd.ExecuteScalar()
             Catch ex As Exception
                 MsgBox("Error in update StockLEVELS" & ex.ToString)
             End Try
 
-            nn = "INSERT INTO s3STOCKLOCLEVEL (SYSID,sSTOCKID,sCOLOURID,sLOCATIONID,sNOATLOCATION) VALUES (" & newx & "," & ppp.Fields("sSTOCKID").Value.ToString & "," & ppp.Fields("sCOLOURID").Value.ToString & "," & GetDefaultLOC().ToString & "," & ppp.Fields("sCURRENT").Value.ToString & ")"
+            sSQL = "INSERT INTO s3STOCKLOCLEVEL (SYSID,sSTOCKID,sCOLOURID,sLOCATIONID,sNOATLOCATION) VALUES (" & newID & "," & levelsRs.Fields("sSTOCKID").Value.ToString & "," & levelsRs.Fields("sCOLOURID").Value.ToString & "," & GetDefaultLOC().ToString & "," & levelsRs.Fields("sCURRENT").Value.ToString & ")"
             myCmd.Connection = myDad.myOleConnection
-            myCmd.CommandText = nn
+            myCmd.CommandText = sSQL
             Try
                 myCmd.ExecuteScalar()
             Catch ex As Exception
@@ -418,9 +418,9 @@ Partial Public Class frmStockRecords
             If nodo = False Then
                 ProgressBar1.Value = ProgressBar1.Value + 1
             End If
-            ppp.MoveNext()
+            levelsRs.MoveNext()
         Loop
-        ppp.Close()
+        levelsRs.Close()
         myCmd.Dispose()
         myCmn.Dispose()
 

@@ -19,7 +19,7 @@ Partial Public Class frmStockRecords
         End With
 
         Dim lvStockTypes As ListView
-        Dim iKvax As Integer
+        Dim iItem As Integer
 
 
         Dim mySQL As String
@@ -53,23 +53,23 @@ Partial Public Class frmStockRecords
                 sRs = New ADODB.Recordset
                 Dim strMyProper As String = ""
                 Cursor.Current = Cursors.WaitCursor
-                For iKvax = 0 To lvStockTypes.Items.Count - 1
-                    If lvStockTypes.Items(iKvax).Checked = True Then
+                For iItem = 0 To lvStockTypes.Items.Count - 1
+                    If lvStockTypes.Items(iItem).Checked = True Then
                         'see if already exists
-                        strMyProper = "SELECT * FROM s3STOCKRANGECOSTING WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID=" & lvStockTypes.Items(iKvax).SubItems(3).Text
+                        strMyProper = "SELECT * FROM s3STOCKRANGECOSTING WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID=" & lvStockTypes.Items(iItem).SubItems(3).Text
                         sRs.Open(strMyProper, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If sRs.RecordCount < 1 Then
                             myCommand = New OleDbCommand
                             myNCommand = New OleDbCommand
                             iNewID1 = CLng(GetNewSeed(myDad).ToString)
-                            myCommand.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & iNewID1.ToString & "," & lvStockTypes.Items(iKvax).SubItems(1).Text & "," & iStockSYSCODE.ToString & "," & lvStockTypes.Items(iKvax).SubItems(3).Text & "," & lvStockTypes.Items(iKvax).SubItems(1).Text & ")"
+                            myCommand.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sLISTPRICE,sSTOCKID,sRANGEID,sLEADTIME) VALUES (" & iNewID1.ToString & "," & lvStockTypes.Items(iItem).SubItems(1).Text & "," & iStockSYSCODE.ToString & "," & lvStockTypes.Items(iItem).SubItems(3).Text & "," & lvStockTypes.Items(iItem).SubItems(1).Text & ")"
                             myCommand.Connection = myDad.myOleConnection
                             myCommand.ExecuteScalar()
                             myCommand.Dispose()
                             If chkboxMadeIn.Checked = True Then
                                 iNewID2 = CLng(GetNewSeed(myDad).ToString)
                                 iSuppID = GetSYSIDfromTEXT("s3SUPPLIERS", "sCODE", cnstDefCustCode)
-                                myCommand.CommandText = "INSERT INTO s3STOCKSUPPS (SYSID,sSUPPID,sRANGEID,sSTOCKID,sDEFAULT) VALUES (" & iNewID2.ToString & "," & iSuppID.ToString & "," & lvStockTypes.Items(iKvax).SubItems(3).Text & "," & iStockSYSCODE.ToString & ",'True')"
+                                myCommand.CommandText = "INSERT INTO s3STOCKSUPPS (SYSID,sSUPPID,sRANGEID,sSTOCKID,sDEFAULT) VALUES (" & iNewID2.ToString & "," & iSuppID.ToString & "," & lvStockTypes.Items(iItem).SubItems(3).Text & "," & iStockSYSCODE.ToString & ",'True')"
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
                                 myCommand.Dispose()
@@ -82,9 +82,9 @@ Partial Public Class frmStockRecords
                                 myNCommand.Dispose()
 
                             End If
-                            AddRangeLevels(iStockSYSCODE.ToString, lvStockTypes.Items(iKvax).SubItems(3).Text)
+                            AddRangeLevels(iStockSYSCODE.ToString, lvStockTypes.Items(iItem).SubItems(3).Text)
                         Else
-                            cMsgBoxOK("Ok", "Cannot Add the Range " & lvStockTypes.Items(iKvax).SubItems(0).Text & " as it is already in the list.", "Range Error", False, False)
+                            cMsgBoxOK("Ok", "Cannot Add the Range " & lvStockTypes.Items(iItem).SubItems(0).Text & " as it is already in the list.", "Range Error", False, False)
                         End If
                         sRs.Close()
                     End If
@@ -125,38 +125,38 @@ Partial Public Class frmStockRecords
     End Sub
 
     Private Sub btRemoveSelectedRanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRemoveSelectedRanges.Click
-        Dim iKvax As Integer
+        Dim iItem As Integer
         Dim strResult As String
         If lvRanges.CheckedItems.Count > 0 Then
             If cMsgBox("Yes", "No", "This will also Remove any Associated Supplier Information. Are you sure you want to Remove the ticked Ranges?", "Confirm Removal", False, False) = 1 Then
 
                 Cursor.Current = Cursors.WaitCursor
-                iKvax = 0
+                iItem = 0
                 strResult = ""
                 Try
                     Dim myCommand As OleDbCommand
                     myCommand = New OleDbCommand
-                    For iKvax = 0 To lvRanges.Items.Count - 1
-                        If lvRanges.Items(iKvax).Checked = True Then
-                            strResult = CheckRangeUsed(iStockSYSCODE.ToString, lvRanges.Items(iKvax).SubItems(4).Text, lvRanges.Items(iKvax).SubItems(3).Text)
+                    For iItem = 0 To lvRanges.Items.Count - 1
+                        If lvRanges.Items(iItem).Checked = True Then
+                            strResult = CheckRangeUsed(iStockSYSCODE.ToString, lvRanges.Items(iItem).SubItems(4).Text, lvRanges.Items(iItem).SubItems(3).Text)
                             If strResult = "" Then
-                                myCommand.CommandText = "DELETE FROM s3STOCKRANGECOSTING WHERE SYSID=" & lvRanges.Items(iKvax).SubItems(3).Text
+                                myCommand.CommandText = "DELETE FROM s3STOCKRANGECOSTING WHERE SYSID=" & lvRanges.Items(iItem).SubItems(3).Text
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
-                                myCommand.CommandText = "DELETE FROM s3STOCKSUPPS WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID = " & lvRanges.Items(iKvax).SubItems(4).Text
+                                myCommand.CommandText = "DELETE FROM s3STOCKSUPPS WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID = " & lvRanges.Items(iItem).SubItems(4).Text
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
-                                myCommand.CommandText = "DELETE FROM s3STOCKSUPPLIERS WHERE sRANGECOSTID=" & lvRanges.Items(iKvax).SubItems(3).Text
+                                myCommand.CommandText = "DELETE FROM s3STOCKSUPPLIERS WHERE sRANGECOSTID=" & lvRanges.Items(iItem).SubItems(3).Text
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
-                                myCommand.CommandText = "DELETE FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID = " & lvRanges.Items(iKvax).SubItems(4).Text
+                                myCommand.CommandText = "DELETE FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sRANGEID = " & lvRanges.Items(iItem).SubItems(4).Text
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
-                                myCommand.CommandText = "DELETE FROM s3STOCKLOCLEVEL WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sCOLOURID = " & lvRanges.Items(iKvax).SubItems(4).Text
+                                myCommand.CommandText = "DELETE FROM s3STOCKLOCLEVEL WHERE sSTOCKID=" & iStockSYSCODE.ToString & " AND sCOLOURID = " & lvRanges.Items(iItem).SubItems(4).Text
                                 myCommand.Connection = myDad.myOleConnection
                                 myCommand.ExecuteScalar()
                             Else
-                                cMsgBoxOK("Ok", strResult & vbCrLf & "Cannot be removed as history would be lost.", lvRanges.Items(iKvax).SubItems(0).Text, False, False)
+                                cMsgBoxOK("Ok", strResult & vbCrLf & "Cannot be removed as history would be lost.", lvRanges.Items(iItem).SubItems(0).Text, False, False)
                             End If
                         End If
                     Next
@@ -332,9 +332,9 @@ Partial Public Class frmStockRecords
 
         If cMsgBox("Yes", "No", "Are you Sure?", "Copy 'Cost Price' to all ranges?", False, False) = 1 Then
             Cursor.Current = Cursors.WaitCursor
-            Dim iKvax As Integer
-            For iKvax = 0 To lvRanges.Items.Count - 1
-                lvRanges.Items(iKvax).SubItems(1).Text = Val(Mid(lRetCost.Text, 2, lRetCost.Text.Length - 1)).ToString
+            Dim iItem As Integer
+            For iItem = 0 To lvRanges.Items.Count - 1
+                lvRanges.Items(iItem).SubItems(1).Text = Val(Mid(lRetCost.Text, 2, lRetCost.Text.Length - 1)).ToString
             Next
             Dim myCosts As New System.Data.OleDb.OleDbCommand
             Dim myCostTrans As OleDbTransaction = myDad.myOleConnection.BeginTransaction()
@@ -352,9 +352,9 @@ Partial Public Class frmStockRecords
             myCosts.Dispose()
 
             Dim myRecost As New System.Data.OleDb.OleDbCommand
-            For iKvax = 0 To lvRanges.Items.Count - 1
+            For iItem = 0 To lvRanges.Items.Count - 1
                 Try
-                myRecost.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(iKvax).SubItems(3).Text & "," & lvRanges.Items(iKvax).SubItems(1).Text & "," & lvRanges.Items(iKvax).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(iKvax).SubItems(4).Text & ",'" & Format(CDate(lvRanges.Items(iKvax).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(iKvax).SubItems(7).Text & "," & lvRanges.Items(iKvax).SubItems(5).Text & ")"
+                myRecost.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sCOSTPRICE,sLISTPRICE,sSTOCKID,sRANGEID,sDATEOFCOST,sSUPID,sLEADTIME) VALUES (" & lvRanges.Items(iItem).SubItems(3).Text & "," & lvRanges.Items(iItem).SubItems(1).Text & "," & lvRanges.Items(iItem).SubItems(2).Text & "," & iStockSYSCODE.ToString & "," & lvRanges.Items(iItem).SubItems(4).Text & ",'" & Format(CDate(lvRanges.Items(iItem).SubItems(6).Text), "MM/dd/yyyy") & "'," & lvRanges.Items(iItem).SubItems(7).Text & "," & lvRanges.Items(iItem).SubItems(5).Text & ")"
                 myRecost.Connection = myDad.myOleConnection
                 myRecost.Transaction = myCostTrans
 
