@@ -24,100 +24,100 @@ Partial Public Class frmHRStaffDetail
                 Dim blnChanged As Boolean = False
 
                 If Not myStaffInfo.Forename = txtForename.Text Then
-                    UpdateTextField("s3STAFF", "FORENAME", txtForename.Text.ToString, "STAFFID", myStaffID.ToString)
+                    UpdateTextField("s3STAFF", "FORENAME", txtForename.Text, "STAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Surname = txtSurname.Text Then
-                    UpdateTextField("s3STAFF", "SURNAME", txtSurname.Text.ToString, "STAFFID", myStaffID.ToString)
+                    UpdateTextField("s3STAFF", "SURNAME", txtSurname.Text, "STAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Title = txtTitle.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sTITLE", txtTitle.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sTITLE", txtTitle.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Address1 = txtAddress1.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS1", txtAddress1.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS1", txtAddress1.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Address2 = txtAddress2.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS2", txtAddress2.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS2", txtAddress2.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Address3 = txtAddress3.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS3", txtAddress3.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS3", txtAddress3.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Address4 = txtAddress4.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS4", txtAddress4.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sADDRESS4", txtAddress4.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.PostCode = txtPostcode.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sPOSTCODE", txtPostcode.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sPOSTCODE", txtPostcode.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 ' A blank home phone box is skipped, so clearing the box never clears the stored
                 ' number. The mobile phone below follows the same rule.
                 If Not txtHomePhone.Text = "" Then
                     If Not myStaffInfo.HomePhone = txtHomePhone.Text Then
-                        UpdateTextField("agHRSTAFFDETAIL", "sHOMEPHONE", txtHomePhone.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                        UpdateTextField("agHRSTAFFDETAIL", "sHOMEPHONE", txtHomePhone.Text, "sSTAFFID", myStaffID)
                         blnChanged = True
                     End If
                 End If
                 If Not txtMobilePhone.Text = "" Then
                     If Not myStaffInfo.MobilePhone = txtMobilePhone.Text Then
-                        UpdateTextField("agHRSTAFFDETAIL", "sMOBILEPHONE", txtMobilePhone.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                        UpdateTextField("agHRSTAFFDETAIL", "sMOBILEPHONE", txtMobilePhone.Text, "sSTAFFID", myStaffID)
                         blnChanged = True
                     End If
                 End If
                 If Not myStaffInfo.EMail = txtEMail.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEMAIL", txtEMail.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEMAIL", txtEMail.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EContact = txtEContact.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sECONTACT", txtEContact.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sECONTACT", txtEContact.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EAddress1 = txtEAddress1.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS1", txtEAddress1.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS1", txtEAddress1.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EAddress2 = txtEAddress2.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS2", txtEAddress2.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS2", txtEAddress2.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EAddress3 = txtEAddress3.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS3", txtEAddress3.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS3", txtEAddress3.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EAddress4 = txtEAddress4.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS4", txtEAddress4.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEADDRESS4", txtEAddress4.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.EPostCode = txtEPostcode.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sEPOSTCODE", txtEPostcode.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sEPOSTCODE", txtEPostcode.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.ERelationship = txtERelationship.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sERELATIONSHIP", txtERelationship.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sERELATIONSHIP", txtERelationship.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Enabled = chkEnabled.Checked Then
                     ' Boolean.ToString stores the flag as the quoted text 'True' or 'False'.
-                    UpdateField("s3STAFF", "ENABLED", "'" & chkEnabled.Checked.ToString & "'", "STAFFID='" & myStaffID.ToString & "'")
+                    UpdateField("s3STAFF", "ENABLED", "'" & chkEnabled.Checked.ToString & "'", "STAFFID='" & myStaffID & "'")
                     'Must look for Staff End Date
                     If Not chkEnabled.Checked = True Then
                         ' Disabling stamps today as the end date, with the month first.
                         ' Re-enabling leaves dEND as it was.
-                        UpdateField("agHRSTAFFDETAIL", "dEND", "'" & Format(Now, "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID.ToString & "'")
+                        UpdateField("agHRSTAFFDETAIL", "dEND", "'" & Format(Now, "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID & "'")
                     End If
                     blnChanged = True
                 End If
                 If Not myStaffInfo.CanSell = chkCanSell.Checked Then
-                    UpdateField("s3STAFF", "CANSELL", "'" & chkCanSell.Checked.ToString & "'", "STAFFID='" & myStaffID.ToString & "'")
+                    UpdateField("s3STAFF", "CANSELL", "'" & chkCanSell.Checked.ToString & "'", "STAFFID='" & myStaffID & "'")
                     blnChanged = True
                 End If
                 If Not myStaffInfo.NINumber = txtNINumber.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sNINUMBER", txtNINumber.Text.ToString, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sNINUMBER", txtNINumber.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
 
@@ -127,24 +127,24 @@ Partial Public Class frmHRStaffDetail
                     Dim dbDeptGen As Long = GetDepartmentID(comboDeptGen.EditValue)
 
                     If Not dbDeptGen = 0 Then
-                        UpdateField("s3STAFF", "DEPARTMENT", dbDeptGen.ToString, "STAFFID='" & myStaffID.ToString & "'")
+                        UpdateField("s3STAFF", "DEPARTMENT", dbDeptGen.ToString, "STAFFID='" & myStaffID & "'")
                         blnChanged = True
                     End If
                 End If
                 If Not myStaffInfo.DOB = txtDOB.Text Then
                     If txtDOB.Text = "" Then
-                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "NULL", "sSTAFFID='" & myStaffID.ToString & "'")
+                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "NULL", "sSTAFFID='" & myStaffID & "'")
                     Else
-                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "'" & Format(CDate(txtDOB.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID.ToString & "'")
+                        UpdateField("agHRSTAFFDETAIL", "dDATEOFBIRTH", "'" & Format(CDate(txtDOB.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID & "'")
                     End If
                     blnChanged = True
                 End If
                 If Not myStaffInfo.ID = txtID.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sUNIQUEID", txtID.Text, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sUNIQUEID", txtID.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 If Not myStaffInfo.Notes = memoNotes.Text Then
-                    UpdateTextField("agHRSTAFFDETAIL", "sNOTES", memoNotes.Text, "sSTAFFID", myStaffID.ToString)
+                    UpdateTextField("agHRSTAFFDETAIL", "sNOTES", memoNotes.Text, "sSTAFFID", myStaffID)
                     blnChanged = True
                 End If
                 ' The stored contact numbers are replaced as a whole. Every old row is deleted,
@@ -166,7 +166,7 @@ Partial Public Class frmHRStaffDetail
 
                 End If
                 If blnStartDateChanged = True Then
-                    UpdateField("agHRSTAFFDETAIL", "dSTART", "'" & Format(CDate(txtStartDate.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID.ToString & "'")
+                    UpdateField("agHRSTAFFDETAIL", "dSTART", "'" & Format(CDate(txtStartDate.Text), "MM/dd/yyyy") & "'", "sSTAFFID='" & myStaffID & "'")
                     blnChanged = True
                 End If
                 ' The success message appears only if something was written, but an audit is
