@@ -265,7 +265,7 @@ Partial Public Class frmPOCollation
 
         If myChk.Checked Then
             myReqDelDate = mydtp.Value
-            myDelDate = "'" & Format(myReqDelDate, "MM/dd/yyyy").ToString() & "'"
+            myDelDate = "'" & Format(myReqDelDate, "MM/dd/yyyy") & "'"
         End If
 
         Try
