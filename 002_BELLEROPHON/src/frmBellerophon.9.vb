@@ -108,7 +108,7 @@ Partial Public Class frmBellerophon
         Dim NBGn As String
         Dim NBIn As String
         Dim NBItem_Form_Name As String
-        Dim myItemName As String = CType(sender, DevExpress.XtraEditors.LabelControl).Text.ToString
+        Dim myItemName As String = CType(sender, DevExpress.XtraEditors.LabelControl).Text
 
         NBItem_Form_Name = CType(sender, DevExpress.XtraEditors.LabelControl).Tag.ToString
         NBIn = CType(sender, DevExpress.XtraEditors.LabelControl).AccessibleDescription.ToString
