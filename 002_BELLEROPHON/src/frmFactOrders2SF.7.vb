@@ -91,7 +91,7 @@ Partial Public Class frmFactOrders2SF
 
     Private Sub dtpFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpFrom.KeyDown
         ' Enter (key code 13) runs the list refresh.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             btnRefreshList.PerformClick()
         End If
 
@@ -156,7 +156,7 @@ Partial Public Class frmFactOrders2SF
     End Sub
 
     Private Sub dtpTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpTo.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             btnRefreshList.PerformClick()
         End If
 
