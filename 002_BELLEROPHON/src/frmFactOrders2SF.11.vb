@@ -44,10 +44,10 @@ Partial Public Class frmFactOrders2SF
                     myDrw = FixNullInt(orditemRS.Fields("sDRAWER").Value).ToString
 
                     ' Each list item is a stock ID of a part in this item's bill of materials.
-                    myList = GetMyParts(CType(FixNullInt(orditemRS.Fields("sITEM").Value), Long), myDad)
+                    myList = GetMyParts(FixNullInt(orditemRS.Fields("sITEM").Value), myDad)
 
                     Dim myRang As Long
-                    myRang = CType(FixNullInt(orditemRS.Fields("sRANGE").Value), Long)
+                    myRang = FixNullInt(orditemRS.Fields("sRANGE").Value)
 
                     Dim i As Short
                     For i = 0 To myList.Items.Count - 1
@@ -204,10 +204,10 @@ Partial Public Class frmFactOrders2SF
                     myDrw = FixNullInt(orditemRS.Fields("sDRAWER").Value).ToString
 
                     ' SubItems(0) holds the BOM stock ID and SubItems(1) the BOM row SYSID.
-                    myList = GetMyPartsWithBOMID(CType(FixNullInt(orditemRS.Fields("sITEM").Value), Long), myDad, 0)
+                    myList = GetMyPartsWithBOMID(FixNullInt(orditemRS.Fields("sITEM").Value), myDad, 0)
 
                     Dim myRang As Long
-                    myRang = CType(FixNullInt(orditemRS.Fields("sRANGE").Value), Long)
+                    myRang = FixNullInt(orditemRS.Fields("sRANGE").Value)
 
                     Dim i As Short
                     For i = 0 To myList.Items.Count - 1
