@@ -373,7 +373,7 @@ Partial Public Class frmPOCollation
                 btGeneratePO.Text = "Create 1 P.O. for the Supplier"
             End If
             If lviewSummary.CheckedItems.Count > 1 Then
-                btGeneratePO.Text = "Create " & CType(lviewSummary.CheckedItems.Count, Integer).ToString & " P.O.'s for the Suppliers"
+                btGeneratePO.Text = "Create " & lviewSummary.CheckedItems.Count.ToString & " P.O.'s for the Suppliers"
             End If
         End If
     End Sub
@@ -406,7 +406,7 @@ Partial Public Class frmPOCollation
                 btnGenerateCommercial.Text = "Create 1 P.O. for the Supplier"
             End If
             If lviewCommSummary.CheckedItems.Count > 1 Then
-                btnGenerateCommercial.Text = "Create " & CType(lviewCommSummary.CheckedItems.Count, Integer).ToString & " P.O.'s for the Suppliers"
+                btnGenerateCommercial.Text = "Create " & lviewCommSummary.CheckedItems.Count.ToString & " P.O.'s for the Suppliers"
             End If
         End If
     End Sub
@@ -481,7 +481,7 @@ Partial Public Class frmPOCollation
                 btnGenerateRetail.Text = "Create 1 P.O. for the Supplier"
             End If
             If lviewRetSummary.CheckedItems.Count > 1 Then
-                btnGenerateRetail.Text = "Create " & CType(lviewRetSummary.CheckedItems.Count, Integer).ToString & " P.O.'s for the Suppliers"
+                btnGenerateRetail.Text = "Create " & lviewRetSummary.CheckedItems.Count.ToString & " P.O.'s for the Suppliers"
             End If
         End If
     End Sub

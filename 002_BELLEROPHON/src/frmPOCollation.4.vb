@@ -119,7 +119,7 @@ Partial Public Class frmPOCollation
             lviewFactOrders.Items.Clear()
             If rs.RecordCount > 0 Then
                 rs.MoveFirst()
-                For intCount = 1 To CInt(rs.RecordCount)
+                For intCount = 1 To rs.RecordCount
 
                     Dim strMySOrderNo$ = "SO"
                     Dim purchDoors = ""
