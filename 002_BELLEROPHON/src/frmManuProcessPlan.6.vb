@@ -77,10 +77,10 @@ Partial Public Class frmManuProcessPlan
             myCount = GetPercTotalForDay(myDay)
             Select Case myCount
                 Case Is > 100
-                    s3GBCode.cMsgBoxOK("Ok", "Capacity Exceeded by " & CInt(myCount - 100).ToString & "%", "Information", False, False)
+                    s3GBCode.cMsgBoxOK("Ok", "Capacity Exceeded by " & (myCount - 100).ToString & "%", "Information", False, False)
                     myTxtPer.SelectAll()
                 Case Is < 100
-                    s3GBCode.cMsgBoxOK("Ok", "Capacity not at Maximum by " & CInt(100 - myCount).ToString & "%", "Information", False, False)
+                    s3GBCode.cMsgBoxOK("Ok", "Capacity not at Maximum by " & (100 - myCount).ToString & "%", "Information", False, False)
                     myTxtPer.SelectAll()
             End Select
 
