@@ -320,7 +320,7 @@ Partial Public Class frmPOCollation
 
         'take out the same items an increment the quantities.
 
-        Dim bOuteRB As Boolean = False
+        Dim bNoItemsFound As Boolean = False
 
         'get the Total Number of SC. BO quantities on the orders.
 
@@ -330,14 +330,14 @@ Partial Public Class frmPOCollation
         If myCommOutLet = True Then
             ' True means there were no rows to group. The summary routine receives this flag
             ' together with the grouped array.
-            bOuteRB = GroupCollatedCommItems()
+            bNoItemsFound = GroupCollatedCommItems()
 
-            ShowCollatedComSummary(bOuteRB, myCommOutLet, lvCollatedItems, lvCollatedSummary)
+            ShowCollatedComSummary(bNoItemsFound, myCommOutLet, lvCollatedItems, lvCollatedSummary)
 
         Else
-            bOuteRB = GroupCollatedRetItems()
+            bNoItemsFound = GroupCollatedRetItems()
 
-            ShowCollatedRetSummary(bOuteRB, myCommOutLet, lvCollatedItems, lvCollatedSummary)
+            ShowCollatedRetSummary(bNoItemsFound, myCommOutLet, lvCollatedItems, lvCollatedSummary)
 
 
         End If
@@ -363,14 +363,14 @@ Partial Public Class frmPOCollation
         Dim n As Integer
         Dim dtDelDate As Date
         Dim strItemCode As String = ""
-        Dim bOUTeRB As Boolean
+        Dim bNoItemsFound As Boolean
         Dim strTempSuppCode As String = ""
         Dim strTempDesc As String = ""
 
         n = 0
         i = 0
 
-        bOUTeRB = True
+        bNoItemsFound = True
         ' With an upper bound of -1 after the reset in Collate, this loop never runs and the
         ' function returns True.
         For i = 0 To arrCOMMPOITEMS.GetUpperBound(0)
@@ -385,7 +385,7 @@ Partial Public Class frmPOCollation
             ' The first row fills slot 0 that the ReDim above already created. Every later row
             ' either merges into an existing slot or grows the array by one.
             If i = 0 Then
-                bOUTeRB = False
+                bNoItemsFound = False
                 arrCOMMGROUPEDITEMS(i).QTY = arrCOMMPOITEMS(i).QTY
                 arrCOMMGROUPEDITEMS(i).ITEMCODE = arrCOMMPOITEMS(i).ITEMCODE
                 arrCOMMGROUPEDITEMS(i).ITEMDESC = arrCOMMPOITEMS(i).ITEMDESC
@@ -425,7 +425,7 @@ Partial Public Class frmPOCollation
 
                 If bItemFound = False Then
                     'ADD THE SUMMARY LINE TO THE ARRAY
-                    bOUTeRB = False
+                    bNoItemsFound = False
                     Dim p As Integer
                     p = arrCOMMGROUPEDITEMS.GetUpperBound(0) + 1
                     ReDim Preserve arrCOMMGROUPEDITEMS(p)
@@ -452,7 +452,7 @@ Partial Public Class frmPOCollation
             End If
         Next
 
-        Return bOUTeRB
+        Return bNoItemsFound
 
     End Function
 
@@ -471,14 +471,14 @@ Partial Public Class frmPOCollation
         Dim n As Integer
         Dim dtDelDate As Date
         Dim strItemCode As String = ""
-        Dim bOUTeRB As Boolean
+        Dim bNoItemsFound As Boolean
         Dim strTempSuppCode As String = ""
         Dim strTempDesc As String = ""
 
         n = 0
         i = 0
 
-        bOUTeRB = True
+        bNoItemsFound = True
         For i = 0 To arrRETPOITEMS.GetUpperBound(0)
             Dim bItemFound As Boolean = False
 
@@ -489,7 +489,7 @@ Partial Public Class frmPOCollation
             dtDelDate = arrRETPOITEMS(i).DELDATE
 
             If i = 0 Then
-                bOUTeRB = False
+                bNoItemsFound = False
                 arrRETGROUPEDITEMS(i).QTY = arrRETPOITEMS(i).QTY
                 arrRETGROUPEDITEMS(i).ITEMCODE = arrRETPOITEMS(i).ITEMCODE
                 arrRETGROUPEDITEMS(i).ITEMDESC = arrRETPOITEMS(i).ITEMDESC
@@ -525,7 +525,7 @@ Partial Public Class frmPOCollation
 
                 If bItemFound = False Then
                     'ADD THE SUMMARY LINE TO THE ARRAY
-                    bOUTeRB = False
+                    bNoItemsFound = False
                     Dim p As Integer
                     p = arrRETGROUPEDITEMS.GetUpperBound(0) + 1
                     ReDim Preserve arrRETGROUPEDITEMS(p)
@@ -552,7 +552,7 @@ Partial Public Class frmPOCollation
             End If
         Next
 
-        Return bOUTeRB
+        Return bNoItemsFound
 
     End Function
 #End Region
