@@ -74,9 +74,9 @@ Partial Public Class frmPOCollation
                     ' swap, rs holds rows from GetWorkTopSQL, which has its own sTYPECODE column.
                     If IsWorkTop = False Then
                         If rs.Fields("sTYPECODE").Value = 14 Then
-                            Dim sHuh As String
+                            Dim sSoldBy As String
                             Dim lColID As Long
-                            sHuh = FixNull(rs.Fields("sSOLDBY").Value) ' <-- ultimately use this to identify whether a worktop is as Linear or an area type
+                            sSoldBy = FixNull(rs.Fields("sSOLDBY").Value) ' <-- ultimately use this to identify whether a worktop is as Linear or an area type
                             ' The order line's sCARCASS is used as the colour ID for matching
                             ' worktop products.
                             lColID = GetID("sCARCASS", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString)
@@ -90,9 +90,9 @@ Partial Public Class frmPOCollation
                                 rs.Close()
                                 rs = rs1
                                 rs1 = New ADODB.Recordset
-                                If sHuh = "E" Then
+                                If sSoldBy = "E" Then
                                 End If
-                                If sHuh = "L" Then
+                                If sSoldBy = "L" Then
                                     Dim lHeight As Long = FixNullInt(GetID("sX", "s3STOCKSTRUCTURE", "sSTOCKID=" & lst.Items(iCount).ToString))
                                     Dim lLength As Double = GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad)
                                     ' myQty is sLENGTH divided by sX in thousandths. For example,
@@ -101,7 +101,7 @@ Partial Public Class frmPOCollation
                                     ' the next part starts again from the ordered quantity.
                                     myQty = lLength / (lHeight / 1000)
                                 End If
-                                If sHuh = "A" Then
+                                If sSoldBy = "A" Then
                                     Dim lHeight As Long = FixNullInt(GetID("sX", "s3STOCKSTRUCTURE", "sSTOCKID=" & lst.Items(iCount).ToString))
                                     Dim lWidth As Long = FixNullInt(GetID("sZ", "s3STOCKSTRUCTURE", "sSTOCKID=" & lst.Items(iCount).ToString))
                                     Dim lLength As Double = GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad)
