@@ -169,7 +169,6 @@ Partial Public Class frmDesignLabel
         Dim defineFont As Font
         Dim defineCMD As String
         Dim rowTEST As DataRow
-        Dim ugh As String
         Dim subsQ As String
         Dim programID As Integer = 78920994
         Dim pColour As String = "K120"
@@ -251,14 +250,12 @@ Partial Public Class frmDesignLabel
             'Then we have to do the virtual fields.
             If Not subsQ = "" Then
                 subsQ = subsQ.Substring(0, subsQ.Length - 1)
-                ugh = getWorkString(pColour, subsQ)
-                grfx.DrawString(ugh, defineFont, Brushes.Black, CInt([paramArray](6)), CInt([paramArray](5)))
+                grfx.DrawString(getWorkString(pColour, subsQ), defineFont, Brushes.Black, CInt([paramArray](6)), CInt([paramArray](5)))
             End If
 
             If Not workFields = "" Then
                 workFields = workFields.Substring(0, workFields.Length - 1)
-                Dim ugh1 As String = getRoutingString(pColour, workFields)
-                grfx.DrawString(ugh1, defineFont, Brushes.Black, CInt([paramArray](6)), CInt([paramArray](5)))
+                grfx.DrawString(getRoutingString(pColour, workFields), defineFont, Brushes.Black, CInt([paramArray](6)), CInt([paramArray](5)))
             End If
         End If
 
