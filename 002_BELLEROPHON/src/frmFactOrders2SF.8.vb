@@ -358,7 +358,7 @@ Partial Public Class frmFactOrders2SF
         myLineCN = 0
 
         Dim myOrderNo, myPOStat, myBatchStr As String
-        Dim myOederNo As Long
+        Dim myOrderID As Long
         myOrderNo = ""
         myPOStat = ""
 
@@ -375,7 +375,7 @@ Partial Public Class frmFactOrders2SF
             Dim myPrintItem As ListViewItem = lviewFactOrders.Items(myExpCnt)
             If myPrintMode = "SINGLE" Then myPrintItem = lviewFactOrders.SelectedItems(0)
 
-            myOederNo = Mid(myPrintOrderNo, 3, Len(myPrintOrderNo))
+            myOrderID = Mid(myPrintOrderNo, 3, Len(myPrintOrderNo))
 
             myBatchStr = ""
 
@@ -392,7 +392,7 @@ Partial Public Class frmFactOrders2SF
                 " s3ORDERBATCH.CHECKIN,a.SAW " & _
                 "FROM s3SAWLIST AS a INNER JOIN " & _
                 "s3ORDERBATCH ON a.BATCHNO = s3ORDERBATCH.BATCHNO " & _
-                "WHERE s3ORDERBATCH.ORDERID = " & myOederNo.ToString
+                "WHERE s3ORDERBATCH.ORDERID = " & myOrderID.ToString
 
             Dim myRSBATSTR As New ADODB.Recordset
 
@@ -426,7 +426,7 @@ Partial Public Class frmFactOrders2SF
             Dim myOrdProgNo As String
             Try
                 myOrderNo = ""
-                myOrdProgNo = GetID("ORDPROGRESS", "s3ORDERS", "SYSID=" & myOederNo.ToString, myDad)
+                myOrdProgNo = GetID("ORDPROGRESS", "s3ORDERS", "SYSID=" & myOrderID.ToString, myDad)
                 myOrderNo = GetText("oDESCRIPTION", "s3ORDERPROGRESS", "SYSID=" & myOrdProgNo, myDad)
             Catch ex As Exception
 
@@ -435,14 +435,14 @@ Partial Public Class frmFactOrders2SF
 
             Try
                 myPOStat = ""
-                myPOStat = GetPOStat(myOederNo.ToString)
+                myPOStat = GetPOStat(myOrderID.ToString)
             Catch ex As Exception
                 ' The marker is appended to the Del Date line, so a failed lookup still prints the
                 ' label.
                 myPOStat = " (Error)"
             End Try
 
-            myBarCode.DataToEncode = myOederNo
+            myBarCode.DataToEncode = myOrderID
             myBarCode.RefreshPrinterDPI()
 
             myMetafile = myBarCode.Picture()
@@ -451,7 +451,7 @@ Partial Public Class frmFactOrders2SF
 
             myPrintDown = myPrintDown + 1
 
-            g.DrawString("Order No: " & "SO" & myOederNo.ToString & " - " & myOrderNo, myPrintFont, System.Drawing.Brushes.Black, 75, myPrintDown)
+            g.DrawString("Order No: " & "SO" & myOrderID.ToString & " - " & myOrderNo, myPrintFont, System.Drawing.Brushes.Black, 75, myPrintDown)
 
             myPrintDown = myPrintDown + 4
 

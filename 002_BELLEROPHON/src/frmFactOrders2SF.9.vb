@@ -227,7 +227,7 @@ Partial Public Class frmFactOrders2SF
         Dim myOleCmd As New OleDbCommand
         Dim myPrevProg As String = ""
         Dim myD As frmBellerophon
-        Dim myPSForee As Color = Color.Black
+        Dim myPFore As Color = Color.Black
         Dim myPBack As Color = Color.MistyRose
         Dim myOrdStat As Short
 
@@ -375,27 +375,27 @@ Partial Public Class frmFactOrders2SF
             End If
 
             If myStatus = "PICK" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.Red
             End If
             If myStatus = "ASMBLY" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.Orange
             End If
             If myStatus = "PACK" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.LimeGreen
             End If
 
             If myStatus = "No Status" Then
-                myPSForee = Color.Black
+                myPFore = Color.Black
                 myPBack = Color.MistyRose
             End If
 
             ' myFactOrdIndex may not point at a row in lviewFactOrders. The error is swallowed so
             ' that the item list still reloads.
             Try
-                lviewFactOrders.Items(myFactOrdIndex).ForeColor = myPSForee
+                lviewFactOrders.Items(myFactOrdIndex).ForeColor = myPFore
                 lviewFactOrders.Items(myFactOrdIndex).BackColor = myPBack
             Catch
 
@@ -423,26 +423,26 @@ Partial Public Class frmFactOrders2SF
             End If
 
             If myStatus = "PICK" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.Red
             End If
             If myStatus = "ASMBLY" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.Orange
             End If
             If myStatus = "PACK" Then
-                myPSForee = Color.White
+                myPFore = Color.White
                 myPBack = Color.LimeGreen
             End If
 
             ' In this branch an order with no status is shown in red text rather than black.
             If myStatus = "No Status" Then
-                myPSForee = Color.Red
+                myPFore = Color.Red
                 myPBack = Color.MistyRose
             End If
 
             Try
-                lviewFactOrders.Items(myFactOrdIndex).ForeColor = myPSForee
+                lviewFactOrders.Items(myFactOrdIndex).ForeColor = myPFore
                 lviewFactOrders.Items(myFactOrdIndex).BackColor = myPBack
             Catch
             End Try
