@@ -350,26 +350,26 @@ Partial Public Class frmFactOrders2SF
             'need to also change the progress of a Factory order status
 
             myOrdStat = GetLatestProg(myOrderNo, "<=", "20", myDad)
-            Dim mySSq As String = ""
+            Dim myOrdProgID As String = ""
             If myOrdStat <> 0 Then
 
                 Dim myr As Long = GetID("SYSID", "s3ORDERPROGRESS", "oORDER=" & myOrdStat.ToString, myDad)
-                mySSq = myr.ToString
+                myOrdProgID = myr.ToString
                 'check if partdesp to partdesp
-                If mySSq = s3GBCode.cnstDESPATCHED Then
+                If myOrdProgID = s3GBCode.cnstDESPATCHED Then
                     ' An order is despatched only when all of its lines are. ISNULL counts lines
                     ' with no progress as not despatched, so one such line makes the order part
                     ' despatched.
                     If CondRecordCount(myDad, "s3ORDERDETAIL", "ISNULL(sDETPROG,0) <> " & s3GBCode.cnstDESPATCHED & " AND sORDERID=" & myOrderNo.ToString) > 0 Then
-                        mySSq = s3GBCode.cnstPARTDESP
+                        myOrdProgID = s3GBCode.cnstPARTDESP
                     End If
                 End If
                 ' The order's stored progress is written before its code is read back for
                 ' colouring.
-                UpdateData("s3ORDERS", "ORDPROGRESS", mySSq, "SYSID=" & myOrderNo.ToString)
+                UpdateData("s3ORDERS", "ORDPROGRESS", myOrdProgID, "SYSID=" & myOrderNo.ToString)
                 ' myStatus is reassigned here before it is ever read, so the value passed in by
                 ' the caller has no effect.
-                myStatus = GetText("oCODE", "s3ORDERPROGRESS", "SYSID=" & mySSq, myDad)
+                myStatus = GetText("oCODE", "s3ORDERPROGRESS", "SYSID=" & myOrdProgID, myDad)
             Else
                 myStatus = "No Status"
             End If
@@ -406,18 +406,18 @@ Partial Public Class frmFactOrders2SF
 
         Else
             Dim myCheckStatus As Short = GetLatestProg(myOrderNo, "<=", "20", myDad)
-            Dim mySSq As String = ""
+            Dim myOrdProgID As String = ""
             If myCheckStatus <> 0 Then
                 Dim myr As Long = GetID("SYSID", "s3ORDERPROGRESS", "oORDER=" & myCheckStatus.ToString, myDad)
-                mySSq = myr.ToString
+                myOrdProgID = myr.ToString
                 'check if partdesp to partdesp
-                If mySSq = s3GBCode.cnstDESPATCHED Then
+                If myOrdProgID = s3GBCode.cnstDESPATCHED Then
                     If CondRecordCount(myDad, "s3ORDERDETAIL", "ISNULL(sDETPROG,0) <> " & s3GBCode.cnstDESPATCHED & " AND sORDERID=" & myOrderNo.ToString) > 0 Then
-                        mySSq = s3GBCode.cnstPARTDESP
+                        myOrdProgID = s3GBCode.cnstPARTDESP
                     End If
                 End If
-                UpdateData("s3ORDERS", "ORDPROGRESS", mySSq, "SYSID=" & myOrderNo.ToString)
-                myStatus = GetText("oCODE", "s3ORDERPROGRESS", "SYSID=" & mySSq, myDad)
+                UpdateData("s3ORDERS", "ORDPROGRESS", myOrdProgID, "SYSID=" & myOrderNo.ToString)
+                myStatus = GetText("oCODE", "s3ORDERPROGRESS", "SYSID=" & myOrdProgID, myDad)
             Else
                 myStatus = "No Status"
             End If
