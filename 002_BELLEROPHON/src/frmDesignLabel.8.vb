@@ -256,8 +256,7 @@ Partial Public Class frmDesignLabel
         Dim firstTime As Boolean = False
         Dim iCounter As Integer
         While startDS.Read = True
-            Dim tanStr As String = startDS("sLabelTables").ToString
-            Dim tSplit() As String = tanStr.Split(",")
+            Dim tSplit() As String = startDS("sLabelTables").ToString.Split(",")
             For iCounter = 0 To tSplit.Length - 1
                 tableNames = tableNames & "'" & tSplit(iCounter).ToString & "',"
             Next
