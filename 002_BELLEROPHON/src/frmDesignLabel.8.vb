@@ -258,7 +258,7 @@ Partial Public Class frmDesignLabel
         While startDS.Read = True
             Dim tSplit() As String = startDS("sLabelTables").ToString.Split(",")
             For iCounter = 0 To tSplit.Length - 1
-                tableNames = tableNames & "'" & tSplit(iCounter).ToString & "',"
+                tableNames = tableNames & "'" & tSplit(iCounter) & "',"
             Next
         End While
         startDS.Close()
