@@ -442,7 +442,7 @@ Partial Public Class frmPONew
         ' description.
         Dim mySeed As String = s3GBCode.GetNewSeed(myDad).ToString
         mySQL = "INSERT INTO s3STOCKDESCRIPTION (SYSID,sDESCRIPTION,sSHORTDESC,sSTockType,sOURCODE,sSTOCKID,sINGUIDE,sMADEIN,sTAGGED,sPUBLISH,sSOLDBY) VALUES (" _
-                & mySeed.ToString & ",'" & CheckString(txtDesc.Text) _
+                & mySeed & ",'" & CheckString(txtDesc.Text) _
                 & "','" & CheckString(txtDesc.Text) & "'," _
                 & GetSYSIDfromTEXT("s3STOCKTYPES", "sTYPECODE", "23").ToString _
                 & ",'" & CheckString(txtCode.Text) _
@@ -520,7 +520,7 @@ Partial Public Class frmPONew
         mySQL &= "sHANDING"
         mySQL &= ") VALUES ("
 
-        mySQL &= mySeed.ToString & ","
+        mySQL &= mySeed & ","
         mySQL &= MainCode.ToString & ","
         ' The dimensions are always 0 here. The grooves that follow are all 0 as well.
         mySQL &= myX.ToString & ","

@@ -75,7 +75,7 @@ Partial Public Class frmPONew
         nRECORDSET.MoveFirst()
         Do Until nRECORDSET.EOF
             mySEED = s3GBCode.GetNewSeed(myDad).ToString
-            mySQL = "INSERT INTO s3STOCKCOLOURS (SYSID,sSTOCKID,sCOLOURID) VALUES (" & mySEED.ToString & "," & MainCode.ToString & "," & nRECORDSET("SYSID").Value.ToString & ")"
+            mySQL = "INSERT INTO s3STOCKCOLOURS (SYSID,sSTOCKID,sCOLOURID) VALUES (" & mySEED & "," & MainCode.ToString & "," & nRECORDSET("SYSID").Value.ToString & ")"
             myCOMM.Connection = myDad.myOleConnection
             myCOMM.CommandText = mySQL
             Call myCOMM.ExecuteScalar()
@@ -96,7 +96,7 @@ Partial Public Class frmPONew
         Try
             mySEED = s3GBCode.GetNewSeed(myDad).ToString
 
-            mySQL = "INSERT INTO s3STOCKLEVELS (SYSID,sSTOCKID,sCOLOURID,sMAXLEVEL,sMINLEVEL,sALLOCATED,sCURRENT,sONORDER) " & "VALUES (" & mySEED.ToString & "," & MainCode.ToString & "," & ColId.ToString & ",99,0,0,0,0)"
+            mySQL = "INSERT INTO s3STOCKLEVELS (SYSID,sSTOCKID,sCOLOURID,sMAXLEVEL,sMINLEVEL,sALLOCATED,sCURRENT,sONORDER) " & "VALUES (" & mySEED & "," & MainCode.ToString & "," & ColId.ToString & ",99,0,0,0,0)"
             myCOMM.Connection = myDad.myOleConnection
             myCOMM.CommandText = mySQL
             Try
@@ -139,10 +139,10 @@ Partial Public Class frmPONew
                 mySQL += "sLISTPRICE,"
                 mySQL += "sLEADTIME"
                 mySQL += ") VALUES ("
-                mySQL += mySEED.ToString & ","
+                mySQL += mySEED & ","
                 mySQL += MainCode.ToString & ","
                 mySQL += nRECORDSET("SYSID").Value.ToString & ",'"
-                mySQL += Replace(sListPrice.ToString, "'", "''") & "',"
+                mySQL += Replace(sListPrice, "'", "''") & "',"
                 mySQL += "10"
                 mySQL += ")"
                 myCOMM.Connection = myDad.myOleConnection
@@ -169,7 +169,7 @@ Partial Public Class frmPONew
         Try
             mySEED = s3GBCode.GetNewSeed(myDad).ToString
 
-            mySQL = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER) VALUES (" & mySEED.ToString & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,99,0,0)"
+            mySQL = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER) VALUES (" & mySEED & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,99,0,0)"
             myCOMM.Connection = myDad.myOleConnection
             myCOMM.CommandText = mySQL
             Try
@@ -194,7 +194,7 @@ Partial Public Class frmPONew
 
         mySEED = s3GBCode.GetNewSeed(myDad).ToString
 
-        mySQL = "INSERT INTO s3BILLOFMATERIALS (SYSID,bSTOCKID,bCHILD,bQTY) " & "VALUES (" & mySEED.ToString & "," & MainCode.ToString & "," & MainCode.ToString & ",1)"
+        mySQL = "INSERT INTO s3BILLOFMATERIALS (SYSID,bSTOCKID,bCHILD,bQTY) " & "VALUES (" & mySEED & "," & MainCode.ToString & "," & MainCode.ToString & ",1)"
         myCOMM.Connection = myDad.myOleConnection
         myCOMM.CommandText = mySQL
         Try

@@ -321,7 +321,7 @@ Partial Public Class frmPONew
                 'Set the SQL Strong to try and match a record in the Levels Table. (Current Poster ID, StockID, WarehouseID)
                 mySQL = "SELECT TOP 1 * FROM s3STOCKRANGECOSTING WHERE SYSID="
                 myLevel = FixNullInt(tmpADORcd.Fields("pSTOCKCRANGECOSTID").Value)
-                mySQL = mySQL.ToString & myLevel.ToString
+                mySQL = mySQL & myLevel.ToString
                 StockLevels.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 If StockLevels.RecordCount > 0 Then
                     'Stock Range exists - So update the order qty and place 
