@@ -230,8 +230,8 @@ Partial Public Class frmWorktops
             sSQL += "(SYSID,pPONO,pTIME,pDATE,pPERIODNO,pSUPPNAME,pCUSTNAME,pORDEREDBY,pVALUEEXVAT,"
             sSQL += "pVAT,pTOTAL,pAUTH,pLASTUPDBY,pLASTUPDTIME,pLASTUPDDATE,pSUPPREF,pSTATUS,pSTATUSDATE,"
             sSQL += "pREQDELDATE,pCOLLATED,pDELADDID) VALUES "
-            sSQL += "(" & myLID.ToString & ","
-            sSQL += myOrderNo.ToString & ",'"
+            sSQL += "(" & myLID & ","
+            sSQL += myOrderNo & ",'"
             sSQL += Format(Now, "HH:mm") & "','"
             sSQL += Format(Now, "MM/dd/yyyy") & "','"
             sSQL += s3GBCode.GetPeriodNo(myDad).ToString & "',"
@@ -278,8 +278,8 @@ Partial Public Class frmWorktops
                 sSQL += "pLASTUPDDATE,pCOSTCENTRE,pSTATUS,pSTATUSDATE,pQTYREC,"
                 sSQL += "pSTOCKCRANGECOSTID,pCOLLATED,pACCCODE) VALUES "
 
-                sSQL += "(" & myLID.ToString & ","
-                sSQL += myOrderNo.ToString & ","
+                sSQL += "(" & myLID & ","
+                sSQL += myOrderNo & ","
                 sSQL += "?,"
                 sSQL += "?,"
 
@@ -344,7 +344,7 @@ Partial Public Class frmWorktops
 
         ' Success is reported only if both the header and every line were saved.
         If myErrPOMain = False Then
-            s3GBCode.cMsgBoxOK("Ok", "P.O. No " & myOrderNo.ToString & " created.", "Success", False, False)
+            s3GBCode.cMsgBoxOK("Ok", "P.O. No " & myOrderNo & " created.", "Success", False, False)
         End If
 
     End Sub
