@@ -222,8 +222,8 @@ Partial Public Class frmWorktops1
             mySQL0 = mySQL0 & "pREQDELDATE,pCOLLATED,pDELADDID) VALUES "
             ' SYSID comes from the general seed, while pPONO is the number from s3POSEED. Each
             ' line below repeats pPONO to link it to this header.
-            mySQL0 = mySQL0 & "(" & myPONODate.ToString & ","
-            mySQL0 = mySQL0 & tempPOID.ToString & ",'"
+            mySQL0 = mySQL0 & "(" & myPONODate & ","
+            mySQL0 = mySQL0 & tempPOID & ",'"
             mySQL0 = mySQL0 & Format(Now, "HH:mm") & "','"
             mySQL0 = mySQL0 & Format(Now, "MM/dd/yyyy") & "','"
             mySQL0 = mySQL0 & s3GBCode.GetPeriodNo(myDad).ToString & "',"
@@ -251,7 +251,7 @@ Partial Public Class frmWorktops1
             Exit Sub
         End Try
 
-        Dim taxLibID As Long = s3GBCode.GetID("SYSCURRENCIES", "s3SUPPLIERS", "SYSID=" & lvTopList.Items(0).SubItems(6).Text.ToString, myDad)
+        Dim taxLibID As Long = s3GBCode.GetID("SYSCURRENCIES", "s3SUPPLIERS", "SYSID=" & lvTopList.Items(0).SubItems(6).Text, myDad)
         ' A supplier with no currency set (0) falls back to the home currency.
         If taxLibID = 0 Then taxLibID = s3GBCode.GetID("SYSCURRENCIES", "agCURRENCIES", "bHOMECURR='True'", myDad)
 
@@ -270,8 +270,8 @@ Partial Public Class frmWorktops1
                 mySQL = mySQL & "pTOTAL,pAUTH,pADDEDBY,pADDEDTIME,pADDEDDATE,pLASTUPDBY,pLASTUPDTIME,"
                 mySQL = mySQL & "pLASTUPDDATE,pCOSTCENTRE,pSTATUS,pSTATUSDATE,pQTYREC,"
                 mySQL = mySQL & "pSTOCKCRANGECOSTID,pCOLLATED,pACCCODE,SYSCURRENCIES,sEXCHRATE,pVATRATE) VALUES "
-                mySQL = mySQL & "(" & myPONODate.ToString & ","
-                mySQL = mySQL & tempPOID.ToString & ","
+                mySQL = mySQL & "(" & myPONODate & ","
+                mySQL = mySQL & tempPOID & ","
                 mySQL = mySQL & "?,"
                 mySQL = mySQL & "?,"
                 errStr = s3GBCode.CheckString(lvTopList.Items.Item(Count).SubItems(7).Text)
@@ -334,7 +334,7 @@ Partial Public Class frmWorktops1
             isError = True
             s3GBCode.cMsgBoxOK("Ok", "Error Saving P.O. Item Details.", "Error", False, False)
         End Try
-        If Not isError Then s3GBCode.cMsgBoxOK("Ok", "P.O. No " & tempPOID.ToString & " created.", "Success", False, False)
+        If Not isError Then s3GBCode.cMsgBoxOK("Ok", "P.O. No " & tempPOID & " created.", "Success", False, False)
 
     End Sub
 
