@@ -297,7 +297,7 @@ Partial Public Class frmRanges
 
         Try
             LevelNSysID = GetNewSeed(myDad).ToString
-            strSQL = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER,sUNALLOCATED) VALUES (" & LevelNSysID.ToString & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,1,0,0,0)"
+            strSQL = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER,sUNALLOCATED) VALUES (" & LevelNSysID & "," & MainCode.ToString & "," & RangeId.ToString & ",0,0,1,0,0,0)"
             myOleDbCommand.Connection = myDad.myOleConnection
             myOleDbCommand.CommandText = strSQL
             Try
