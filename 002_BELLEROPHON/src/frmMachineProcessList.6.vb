@@ -194,7 +194,7 @@ Partial Public Class frmMachineProcessList
         sSQL = sSQL & " INNER JOIN  agMACHINEGROUPS ON agMACHINES.sGROUPID = agMACHINEGROUPS.sSYSMACHINEGROUPS"
         sSQL = sSQL & " INNER JOIN  agMACHINEDOWNTIME ON agMACHINES.sSYSMACHINES = agMACHINEDOWNTIME.sMACHINEID"
 
-        sSQL = sSQL & " WHERE ('" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "' > sSTARTDATE) AND  ('" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "' < sENDDATE ) AND (sTYPE = 'DOWN') AND (sSYSMACHINES = '" & hiddenSawToSendList.Text.ToString & "')"
+        sSQL = sSQL & " WHERE ('" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "' > sSTARTDATE) AND  ('" & Format(Now, "MM/dd/yyyy HH:mm:ss") & "' < sENDDATE ) AND (sTYPE = 'DOWN') AND (sSYSMACHINES = '" & hiddenSawToSendList.Text & "')"
 
 
         rsCheck.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
@@ -217,7 +217,7 @@ Partial Public Class frmMachineProcessList
                 If globGroupdispType = "Colour" Then
                     SQLR = "INSERT INTO s3SAWLIST (SYSID,SAW,COLOUR,PART,MATERIAL,QTY,CUTSTATUS,DATEADDED,TIMEADDED,USERADDED,BATCHNO,BATCHSEQ,MISSING) VALUES"
                     SQLR = SQLR & "(" & GetNewSeed(myDad).ToString
-                    SQLR = SQLR & "," & hiddenSawToSendList.Text.ToString
+                    SQLR = SQLR & "," & hiddenSawToSendList.Text
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "COLORID").ToString
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "MATID").ToString
@@ -249,7 +249,7 @@ Partial Public Class frmMachineProcessList
                 ElseIf globGroupdispType = "Range" Then
                     SQLR = "INSERT INTO s3SAWLIST (SYSID,SAW,COLOUR,PART,MATERIAL,QTY,CUTSTATUS,DATEADDED,TIMEADDED,USERADDED,BATCHNO,BATCHSEQ,MISSING, RANGEID) VALUES"
                     SQLR = SQLR & "(" & GetNewSeed(myDad).ToString
-                    SQLR = SQLR & "," & hiddenSawToSendList.Text.ToString
+                    SQLR = SQLR & "," & hiddenSawToSendList.Text
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "COLORID").ToString
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString
                     SQLR = SQLR & "," & GVcutlist.GetRowCellValue(RECO, "MATID").ToString
@@ -309,7 +309,7 @@ Partial Public Class frmMachineProcessList
                 SQLO = SQLO & " INNER JOIN s3STOCKROUTING ON s3ROUTESTAGES.SYSID = sSTAGE "
 
                 SQLO = SQLO & " WHERE ((PART = '" & GVcutlist.GetRowCellValue(RECO, "PARTID").ToString & "') AND"
-                SQLO = SQLO & " ((SAW = '" & hiddenSawToSendList.Text.ToString & "') AND"
+                SQLO = SQLO & " ((SAW = '" & hiddenSawToSendList.Text & "') AND"
                 SQLO = SQLO & " ((MATERIAL = '" & GVcutlist.GetRowCellValue(RECO, "MATID").ToString & "') AND"
                 SQLO = SQLO & " ((BATCHNO = '" & BATCHNO.ToString & "') AND"
                 SQLO = SQLO & " ((COLOUR = '" & GVcutlist.GetRowCellValue(RECO, "COLORID").ToString & "') AND"

@@ -38,7 +38,7 @@ Partial Public Class frmMachineProcessList
                     cmd.Parameters.Clear()
                     ' A new seed is taken for each row, so each saw row gets its own SYSID.
                     cmd.Parameters.AddWithValue("SYSID", GetNewSeed(myDad))
-                    cmd.Parameters.AddWithValue("SAW", hiddenSawToSendList.Text.ToString)
+                    cmd.Parameters.AddWithValue("SAW", hiddenSawToSendList.Text)
                     cmd.Parameters.AddWithValue("COLOUR", GVmissing.GetRowCellValue(ii, "COLORID"))
                     cmd.Parameters.AddWithValue("PART", GVmissing.GetRowCellValue(ii, "PARTID"))
                     cmd.Parameters.AddWithValue("MATERIAL", GVmissing.GetRowCellValue(ii, "MATID"))
