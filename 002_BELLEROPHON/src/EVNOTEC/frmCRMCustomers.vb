@@ -125,7 +125,7 @@ Partial Public Class frmCRMCustomers
     ''' </summary>
     Private Function OpenCustomerSysID() As Recordset
         Dim cmd As New ADODB.Command
-        Dim custNo As String = CStr(lblCUSTNO.Text)
+        Dim custNo As String = lblCUSTNO.Text
 
         cmd.ActiveConnection = myDad.myConnection
         cmd.CommandText = "Select sysID from s3Customer where customerno = ?"
