@@ -357,10 +357,8 @@ Partial Public Class frmCustomers
                 mylview.Columns.Add("Locality", 30, HorizontalAlignment.Left)
                 mylview.Columns.Add("Town", 30, HorizontalAlignment.Left)
                 mylview.Columns.Add("County", 30, HorizontalAlignment.Left)
-                Dim myFrmBellerophon As frmBellerophon = myDad
-                Dim mySelectedRow As ListView = _
-                s3GBCode.DbPicker("Tick a Code or Click Ok to Exit", myFrmBellerophon.myConnection, mylview, mySQLStr, False)
-                Dim myCompPostCodeLV As ListView = mySelectedRow
+                Dim myCompPostCodeLV As ListView = _
+                s3GBCode.DbPicker("Tick a Code or Click Ok to Exit", myDad.myConnection, mylview, mySQLStr, False)
                 Cursor.Current = Cursors.Default
                 If myCompPostCodeLV.Items.Count > 0 Then
                     Dim i As Integer
@@ -447,9 +445,8 @@ Partial Public Class frmCustomers
         Dim sqlstring As String
         sqlstring = "INSERT INTO " & myTable & " (" & myFields & ") VALUES (" & myValues & ")"
         Dim myConn As New OleDb.OleDbCommand
-        Dim myFrmBellerophon As frmBellerophon = myDad
         myConn.CommandText = sqlstring
-        myConn.Connection = myFrmBellerophon.myOleConnection
+        myConn.Connection = myDad.myOleConnection
         myConn.ExecuteScalar()
     End Sub
 #End Region
