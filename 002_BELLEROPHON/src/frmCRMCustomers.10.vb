@@ -498,9 +498,8 @@ Partial Public Class frmCRMCustomers
         Dim strSQL As String
         strSQL = "INSERT INTO " & myTable & " (" & myFields & ") VALUES (" & myValues & ")"
         Dim myOLECMD As New System.Data.OleDb.OleDbCommand
-        Dim mysConn As frmBellerophon = myDad
         myOLECMD.CommandText = strSQL
-        myOLECMD.Connection = mysConn.myOleConnection
+        myOLECMD.Connection = myDad.myOleConnection
         myOLECMD.ExecuteScalar()
     End Sub
 
