@@ -198,9 +198,7 @@ Partial Module s3GBCode
         objCmd.Connection = myDad.myOleConnection
         objCmd.CommandText = "SELECT BEMAIL FROM AGTASKADMIN WHERE SYSTASKADMIN = " & taskID
 
-        Dim objEnabled As Object = objCmd.ExecuteScalar()
-
-        Return FixNullBool(objEnabled)
+        Return FixNullBool(objCmd.ExecuteScalar())
     End Function
 
 #End Region

@@ -382,8 +382,7 @@ Partial Module s3GBCode
         Dim myCommand As New OleDbCommand
         myCommand.Connection = myMain.myOleConnection
         myCommand.CommandText = "SELECT ISNULL(bQTY,'1') from s3BILLOFMATERIALS WHERE bSTOCKID=" & STOCKID & " AND bCHILD=" & sysId
-        Dim myReturn As Integer = myCommand.ExecuteScalar
-        Return myReturn
+        Return myCommand.ExecuteScalar
     End Function
 
     ''' <summary>
