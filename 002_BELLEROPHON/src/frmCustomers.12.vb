@@ -23,7 +23,7 @@ Partial Public Class frmCustomers
             Dim sqlstring As String
 
             sqlstring = "SELECT * FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID=" & lblSYSID.Text
-            rs.Open(sqlstring, myDad.myConnection, 1, -1)
+            rs.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rs.RecordCount > 0 Then
                 Try
@@ -67,7 +67,7 @@ Partial Public Class frmCustomers
                         sqlstring &= "s3CUSTOMERTYPES ON s3CUSTOMER.TYPE = s3CUSTOMERTYPES.SYSID "
                         sqlstring &= "WHERE (s3CUSTOMER.SYSID <> " & lblSYSID.Text & ") "
                         sqlstring &= "AND (s3CUSTOMERTYPES.DESCRIPTION <> 'End User')"
-                        rs1.Open(sqlstring, myDad.myConnection, 1, -1)
+                        rs1.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                         rs1.MoveFirst()
                         myRows = rs1.RecordCount
                         pb1.Visible = True
@@ -81,7 +81,7 @@ Partial Public Class frmCustomers
                         sqlstring &= "WHERE (s3CUSTOMER.SYSID <> " & lblSYSID.Text & ") "
                         sqlstring &= "AND (s3CUSTOMERTYPES.DESCRIPTION <> 'End User') "
                         sqlstring &= "AND (s3CUSTOMERTYPES.SYSID = " & arrCUSTTYPE(cboxCustTypeDisc.SelectedIndex).SYSID.ToString & ")"
-                        rs1.Open(sqlstring, myDad.myConnection, 1, -1)
+                        rs1.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                         rs1.MoveFirst()
                         myRows = rs1.RecordCount
                         pb1.Visible = True
@@ -214,7 +214,7 @@ Partial Public Class frmCustomers
         Dim rs As New ADODB.Recordset
         Dim sqlstring As String
         sqlstring = "SELECT * FROM s3CUSTOMERCREDIT"
-        rs.Open(sqlstring, myDad.myConnection, 1, -1)
+        rs.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If rs.RecordCount > 0 Then
             Dim i As Short
             rs.MoveFirst()
@@ -239,7 +239,7 @@ Partial Public Class frmCustomers
         Dim rs As New ADODB.Recordset
         Dim sqlstring As String
         sqlstring = "SELECT * FROM s3MANAGERCODES"
-        rs.Open(sqlstring, myDad.myConnection, 1, -1)
+        rs.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If rs.RecordCount > 0 Then
             Dim i As Short
             rs.MoveFirst()
@@ -263,7 +263,7 @@ Partial Public Class frmCustomers
         Dim rs As New ADODB.Recordset
         Dim sqlstring As String
         sqlstring = "SELECT * FROM s3COUNTRYCODES ORDER BY cCODE ASC"
-        rs.Open(sqlstring, myDad.myConnection, 1, -1)
+        rs.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If rs.RecordCount > 0 Then
             Dim i As Short
             rs.MoveFirst()
@@ -418,7 +418,7 @@ Partial Public Class frmCustomers
             Dim sqlstring As String = ""
             Dim myCode As String = ""
             sqlstring = "SELECT * FROM s3STOCKTYPES"
-            rs.Open(sqlstring, myDad.myConnection, 1, -1)
+            rs.Open(sqlstring, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             'TO POPULATE GRID
             lviewProdTypes.Items.Clear()

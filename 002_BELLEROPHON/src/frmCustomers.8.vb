@@ -13,7 +13,7 @@ Partial Public Class frmCustomers
         If UCase(myOldAccountNo) <> txtAccNo.Text Then
             Dim strSQL As String
             strSQL = "SELECT ACCOUNTNO FROM s3CUSTOMER WHERE ACCOUNTNO='" & Replace(txtAccNo.Text, "'", "''") & "'"
-            rsUpdate.Open(strSQL, myDad.myConnection, 1, -1)
+            rsUpdate.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rsUpdate.RecordCount > 0 Then
                 AccUsed = True
@@ -286,7 +286,7 @@ Partial Public Class frmCustomers
             Dim strSQL As String
 
             strSQL = "SELECT * FROM s3MARKETLEADS ORDER BY SOURCENAME ASC"
-            rsFill.Open(strSQL, myDad.myConnection, 1, -1)
+            rsFill.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rsFill.RecordCount > 0 Then
                 rsFill.MoveFirst()
@@ -321,7 +321,7 @@ Partial Public Class frmCustomers
                 Dim strSQL As String
 
                 strSQL = "SELECT * FROM s3MARKETLEADS WHERE SOURCEPARENT=" & arrSOURCEMASTER(cboxSourceMaster.SelectedIndex).SYSID.ToString & " ORDER BY SOURCENAME ASC"
-                rsFill.Open(strSQL, myDad.myConnection, 1, -1)
+                rsFill.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
                 If rsFill.RecordCount > 0 Then
                     rsFill.MoveFirst()
@@ -357,7 +357,7 @@ Partial Public Class frmCustomers
             Dim strSQL As String
 
             strSQL = "SELECT * FROM s3ORDERTYPELEVEL2"
-            rsFill.Open(strSQL, myDad.myConnection, 1, -1)
+            rsFill.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rsFill.RecordCount > 0 Then
                 rsFill.MoveFirst()
@@ -390,7 +390,7 @@ Partial Public Class frmCustomers
             Dim strSQL As String
 
             strSQL = "SELECT * FROM s3STOCKTYPES"
-            rsFill.Open(strSQL, myDad.myConnection, 1, -1)
+            rsFill.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rsFill.RecordCount > 0 Then
                 rsFill.MoveFirst()
