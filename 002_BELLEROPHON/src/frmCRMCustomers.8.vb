@@ -44,7 +44,7 @@ Partial Public Class frmCRMCustomers
 
             ' First, get the data
             strSQL = "SELECT * FROM s3CUSTOMERDISCOUNTS WHERE cCUSTID='" & lblSYSID.Text & "'"
-            rs.Open(strSQL, myDad.myConnection, 1, -1)
+            rs.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
 
             ' Clear the List View
             lviewDiscounts.Items.Clear()
@@ -92,7 +92,7 @@ Partial Public Class frmCRMCustomers
                         lvItemDiscounts.SubItems.Add("YES")
                         strSQL = "SELECT * FROM s3ORDERTYPELEVEL2 " & _
                                  "WHERE SYSID=" & rs.Fields("cORDTYPE").Value.ToString()
-                        rsTemp.Open(strSQL, myDad.myConnection, 1, -1)
+                        rsTemp.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If rsTemp.RecordCount > 0 Then
                             lvItemDiscounts.SubItems.Add(rsTemp.Fields("lDESC").Value)
                             lvItemDiscounts.SubItems.Add(rs.Fields("cORDTYPE").Value)
@@ -113,7 +113,7 @@ Partial Public Class frmCRMCustomers
                         lvItemDiscounts.SubItems.Add("YES")
                         strSQL = "SELECT * FROM s3STOCKTYPES " & _
                                  "WHERE SYSID=" & rs.Fields("cPRODTYPE").Value.ToString()
-                        rsTemp.Open(strSQL, myDad.myConnection, 1, -1)
+                        rsTemp.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If rsTemp.RecordCount > 0 Then
                             lvItemDiscounts.SubItems.Add(rsTemp.Fields("sTYPECODE").Value)
                             lvItemDiscounts.SubItems.Add(rs.Fields("cPRODTYPE").Value)
@@ -137,7 +137,7 @@ Partial Public Class frmCRMCustomers
                         lvItemDiscounts.SubItems.Add("YES")
                         strSQL = "SELECT * FROM s3RANGES " & _
                                  "WHERE SYSID=" & rs.Fields("cRANGETYPE").Value.ToString()
-                        rsTemp.Open(strSQL, myDad.myConnection, 1, -1)
+                        rsTemp.Open(strSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                         If rsTemp.RecordCount > 0 Then
                             lvItemDiscounts.SubItems.Add(rsTemp.Fields("rRANGENAME").Value)
                             lvItemDiscounts.SubItems.Add(rs.Fields("cRANGETYPE").Value)
