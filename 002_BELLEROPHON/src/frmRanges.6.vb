@@ -11,7 +11,7 @@ Partial Public Class frmRanges
         mySQL = mySQL & "s3STAFF ON s3RANGES.rAVAILBY = s3STAFF.USERid LEFT OUTER JOIN "
         mySQL = mySQL & "s3STAFF AS s3STAFF_1 ON s3RANGES.rADDBY = s3STAFF_1.USERid "
         mySQL = mySQL & "WHERE s3RANGES.SYSID=" & lvRanges.SelectedItems(0).SubItems(2).Text
-        myRS.Open(mySQL, myDad.myConnection, 1, -1)
+        myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRS.RecordCount > 0 Then
             txtAddBy.Text = s3GBCode.FixNull(myRS.Fields("ADDFORENAME").Value) & " " & s3GBCode.FixNull(myRS.Fields("ADDSURNAME").Value) & " " & s3GBCode.FixNull(myRS.Fields("rADDDATE").Value)
             txtAvailBy.Text = s3GBCode.FixNull(myRS.Fields("AVAILFORENAME").Value) & " " & s3GBCode.FixNull(myRS.Fields("AVAILSURNAME").Value) & " " & s3GBCode.FixNull(myRS.Fields("rAVAILDATE").Value)
@@ -54,7 +54,7 @@ Partial Public Class frmRanges
                     Dim iSeed As Long = s3GBCode.GetNewSeed(Me.myDad)
                     Dim iNewSysID As Long = iSeed.ToString
                     mySQL = "SELECT * FROM s3RANGEIMAGES WHERE RANGEID=" & lvRanges.SelectedItems(0).SubItems(3).Text
-                    myRS.Open(mySQL, myDad.myConnection, 1, -1)
+                    myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If myRS.RecordCount < 1 Then
                         myTemp = "INSERT INTO s3RANGEIMAGES (SYSID,RANGEID) VALUES (" & iNewSysID.ToString & "," & lvRanges.SelectedItems(0).SubItems(3).Text & ")"
                         myOleCmd.CommandText = myTemp
@@ -64,7 +64,7 @@ Partial Public Class frmRanges
                     myRS.Close()
                     myRS2 = New ADODB.Recordset
                     mySQL = "SELECT * FROM s3RANGEIMAGES WHERE RANGEID=" & lvRanges.SelectedItems(0).SubItems(3).Text
-                    myRS2.Open(mySQL, myDad.myConnection, 1, 3)
+                    myRS2.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Str = New ADODB.Stream
                     Str.Type = ADODB.StreamTypeEnum.adTypeBinary
                     Str.Open()
@@ -94,7 +94,7 @@ Partial Public Class frmRanges
         Dim myRS As New ADODB.Recordset
         Dim mySQL As String = ""
         mySQL = "SELECT * FROM s3RANGEIMAGES WHERE RANGEID=" & myID
-        myRS.Open(mySQL, myDad.myConnection, 1, -1)
+        myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Dim fs As System.IO.FileStream
         Dim iImage As System.Drawing.Image
         If myRS.RecordCount > 0 Then
@@ -231,7 +231,7 @@ Partial Public Class frmRanges
                 If fRemovedDefault = True Then
                     Dim myRS As New ADODB.Recordset
                     mySQL = "SELECT TOP 1 SYSID FROM s3RANGEDEFCARC WHERE RANGEID=" & lvRanges.SelectedItems(0).SubItems(2).Text
-                    myRS.Open(mySQL, myDad.myConnection, 1, -1)
+                    myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If myRS.RecordCount > 0 Then
                         mySQL = "UPDATE s3RANGEDEFCARC SET cDEFAULT='" & "True" & "' WHERE SYSID=" & myRS.Fields("SYSID").Value.ToString
                         myOleCmd.Connection = myDad.myOleConnection
@@ -293,7 +293,7 @@ Partial Public Class frmRanges
         mySQL = mySQL & "s3STOCKSUPPLIERS.sRANGECOSTID = s3STOCKRANGECOSTING.SYSID "
         mySQL = mySQL & "WHERE (s3STOCKRANGECOSTING.sRANGEID = " & myRangeID & ") "
         mySQL = mySQL & "ORDER BY s3STOCKDESCRIPTION.sOURCODE"
-        myRS.Open(mySQL, myDad.myConnection, 1, -1)
+        myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRS.RecordCount > 0 Then
             With mySFD
                 .Filter = "Comma Seperated Values|*.csv"
