@@ -70,7 +70,7 @@ Partial Public Class frmPONew
         Dim strSQL As String
         Dim mySEED As String 'SEED FOR STOCK TO ALLOW
         strSQL = "SELECT * FROM s3COLOURS WHERE cNAME='NOT REQUIRED'"
-        nRECORDSET.Open(strSQL, myDad.myConnection, 1, -1)
+        nRECORDSET.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
         nRECORDSET.MoveFirst()
         Do Until nRECORDSET.EOF
@@ -120,7 +120,7 @@ Partial Public Class frmPONew
         Dim sDate As String
         Dim mySEED As String 'SEED FOR STOCK TO ALLOW
         strSQL = "SELECT * FROM s3RANGES WHERE rRANGENAME='NOT REQUIRED'"
-        nRECORDSET.Open(strSQL, myDad.myConnection, 2, -1)
+        nRECORDSET.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockUnspecified)
         Try
             nRECORDSET.MoveFirst()
             Do Until nRECORDSET.EOF
@@ -243,7 +243,7 @@ Partial Public Class frmPONew
  "OR (s3CUSTOMERADDRESSES.ADDRESS4 LIKE '%" & mySearch & "%') AND (s3CUSTOMERADDRESSES.DELIVERY = 'Y') " & _
  "OR (s3CUSTOMERADDRESSES.ADDRESS5 LIKE '%" & mySearch & "%') AND (s3CUSTOMERADDRESSES.DELIVERY = 'Y') " & _
  "OR (s3CUSTOMERADDRESSES.POSTCODE LIKE '%" & mySearch & "%') AND (s3CUSTOMERADDRESSES.DELIVERY = 'Y')"
-        myRECORDSET.Open(mySQL, myDad.myConnection, 1, -1)
+        myRECORDSET.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         myLV.Items.Clear()
         If myRECORDSET.RecordCount > 0 Then
             Dim itmx As ListViewItem
@@ -318,7 +318,7 @@ Partial Public Class frmPONew
         Dim mySQL As String = ""
         Dim myRECORDSET As New ADODB.Recordset
         mySQL = "SELECT * FROM s3CUSTOMERADDRESSES WHERE SYSID=" & myDelID
-        myRECORDSET.Open(mySQL, myDad.myConnection, 1, -1)
+        myRECORDSET.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRECORDSET.RecordCount > 0 Then
             txtDelAddress.Text = s3GBCode.FixNull(myRECORDSET("ADDRESS1").Value) & vbCrLf
             txtDelAddress.Text = txtDelAddress.Text & s3GBCode.FixNull(myRECORDSET("ADDRESS2").Value) & vbCrLf
