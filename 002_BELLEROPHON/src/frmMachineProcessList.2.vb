@@ -77,7 +77,7 @@ Partial Public Class frmMachineProcessList
         StrSQL8 = "SELECT * FROM s3ORDERTYPELEVEL3"
         ' Cursor type 1 is a keyset cursor, which reports a real RecordCount. A forward-only
         ' cursor reports -1, and the loop would add nothing.
-        REC8.Open(StrSQL8, myDad.myConnection, 1, -1)
+        REC8.Open(StrSQL8, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         'populate combo
         If REC8.RecordCount > 0 Then
             REC8.MoveFirst()
@@ -181,7 +181,7 @@ Partial Public Class frmMachineProcessList
         strSQL7 = strSQL7 & "  FROM agMACHINEGROUPS   " & _
                       "ORDER BY sGROUPNAME DESC "
 
-        REC7.Open(strSQL7, myDad.myConnection, 1, -1)
+        REC7.Open(strSQL7, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         ' The same SQL fills both the combo and the DataTable, so combo index i matches table row
         ' i. Change the query in one place only and the group names and IDs stop lining up.
