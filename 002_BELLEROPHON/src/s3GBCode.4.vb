@@ -191,7 +191,7 @@ Partial Module s3GBCode
         Dim mySQL As String
         mySQL = "SELECT " & myFields & " FROM " & myTable & " WHERE " & myCriteria
         Try
-            objRs.Open(mySQL, mydad.myConnection, 2)
+            objRs.Open(mySQL, mydad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic)
             SelectDataA = objRs
 
         Catch ex As Exception
