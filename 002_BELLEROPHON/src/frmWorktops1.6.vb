@@ -164,7 +164,7 @@ Partial Public Class frmWorktops1
         retval = "SELECT TOP 1 * FROM s3CUSTOMERADDRESSES WHERE (CUSTOMERID = " & myCustID & ") AND (HEADOFFICE = 'Y')"
         ' Cursor type 1 (keyset) is used so that RecordCount holds a real count. A forward-only
         ' cursor would report -1.
-        myRS.Open(retval, myDad.myConnection, 1)
+        myRS.Open(retval, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
         If myRS.RecordCount > 0 Then
             answer = myRS.Fields("SYSID").Value
         End If
