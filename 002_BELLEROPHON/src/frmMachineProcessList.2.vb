@@ -155,10 +155,10 @@ Partial Public Class frmMachineProcessList
     Private Sub GetThisWeek()
 
         ' Weekday with Monday as first day gives 1 for Monday up to 7 for Sunday, so stepping back
-        ' ddd - 1 days lands on this week's Monday. On a Wednesday ddd is 3 and the date goes back
+        ' iWeekday - 1 days lands on this week's Monday. On a Wednesday iWeekday is 3 and the date goes back
         ' 2 days. The time of day from Now is kept; only the date part is shown.
-        Dim ddd As Integer = Weekday(Now, FirstDayOfWeek.Monday)
-        MyDate = Now.AddDays(-(ddd - 1))
+        Dim iWeekday As Integer = Weekday(Now, FirstDayOfWeek.Monday)
+        MyDate = Now.AddDays(-(iWeekday - 1))
         tbweek.Text = MyDate.ToShortDateString
 
     End Sub
