@@ -225,10 +225,10 @@ Partial Public Class frmCustomers
                 If Asc(e.KeyChar) <> 46 Then
                     e.Handled = True
                 Else
-                    Dim TEXT1xS As Integer
+                    Dim iPointPos As Integer
                     ' InStr is 1-based and returns 0 when there is no "." yet.
-                    TEXT1xS = InStr(1, txtDisc.Text, ".")
-                    If TEXT1xS > 0 Then
+                    iPointPos = InStr(1, txtDisc.Text, ".")
+                    If iPointPos > 0 Then
                         e.Handled = True
                     End If
                 End If
