@@ -251,16 +251,16 @@ Partial Module s3GBCode
     End Function
     Function WeekNumber(ByVal myDate As Date) As Integer
         Dim yyyy, jan1wd, dec31wd, firstwd, lastwd, X, noWeeks As Integer
-        Dim dou52 As Boolean
+        Dim bHas53Weeks As Boolean
         yyyy = myDate.DayOfYear
         jan1wd = Weekday(DateSerial(Year(myDate), 1, 1), FirstDayOfWeek.Sunday) - 1
         dec31wd = Weekday(DateSerial(Year(myDate), 12, 31), FirstDayOfWeek.Sunday) - 1
         firstwd = 7 - (jan1wd - 1)
         lastwd = 7 - (dec31wd - 1)
-        If jan1wd = 4 Or dec31wd = 4 Then dou52 = True Else dou52 = False
+        If jan1wd = 4 Or dec31wd = 4 Then bHas53Weeks = True Else bHas53Weeks = False
         X = (yyyy - firstwd - 4) / 7
         If firstwd >= 4 Then noWeeks = Fix(X) + 2 Else noWeeks = Fix(X) + 1
-        If noWeeks > 52 And Not dou52 Then noWeeks = 1
+        If noWeeks > 52 And Not bHas53Weeks Then noWeeks = 1
         If noWeeks = 0 Then noWeeks = WeekNumber(DateSerial(Year(myDate) - 1, 12, 31))
         WeekNumber = noWeeks
     End Function
