@@ -325,11 +325,11 @@ Partial Public Class frmWorktops
 
             For dd1 As Int16 = 0 To dellist.Items.Count - 1
 
-                Dim nnn As System.Windows.Forms.Panel = flpanel1.Controls.Find(dellist.Items(dd1), True)(0)
+                Dim delPanel As System.Windows.Forms.Panel = flpanel1.Controls.Find(dellist.Items(dd1), True)(0)
 
 
-                If nnn Is Nothing Then Continue For
-                nnn.Dispose()
+                If delPanel Is Nothing Then Continue For
+                delPanel.Dispose()
 
             Next
 
