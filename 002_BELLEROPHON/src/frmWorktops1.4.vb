@@ -282,15 +282,15 @@ safeAdd:
     ''' Returns the text before the first space, or the whole string when it has no space.
     ''' </summary>
     Private Function StripCodeAfterSpace(ByVal myStr As String) As String
-        Dim tself As String = ""
-        Dim rights As Short = 0
-        rights = InStr(myStr, " ", CompareMethod.Text)
-        If rights <> 0 Then
-            tself = Mid(myStr, 1, rights - 1)
+        Dim sBeforeSpace As String = ""
+        Dim iSpacePos As Short = 0
+        iSpacePos = InStr(myStr, " ", CompareMethod.Text)
+        If iSpacePos <> 0 Then
+            sBeforeSpace = Mid(myStr, 1, iSpacePos - 1)
         Else
-            tself = myStr
+            sBeforeSpace = myStr
         End If
-        Return tself
+        Return sBeforeSpace
     End Function
 
 
