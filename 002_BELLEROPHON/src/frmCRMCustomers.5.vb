@@ -67,7 +67,7 @@ Partial Public Class frmCRMCustomers
         If txtFind.Text <> "" Then
             'Create Object to Find Customer
             Dim myRS As New ADODB.Recordset
-            Dim myFiford As String = ""
+            Dim myFindBy As String = ""
             Dim mySQLSTR As String
             Dim myStringToFind As String
             Dim myCheckString As String = ""
@@ -75,17 +75,17 @@ Partial Public Class frmCRMCustomers
             myStringToFind = txtFind.Text
 
             If cboxFindBy.Text = "Customer Name" Then
-                myFiford = "NAME"
+                myFindBy = "NAME"
                 myCheckString = ""
             End If
 
             If cboxFindBy.Text = "Customer No" Then
-                myFiford = "CUSTOMERNO"
+                myFindBy = "CUSTOMERNO"
                 myCheckString = "OR SYSID LIKE ?"
             End If
 
             If cboxFindBy.Text = "Account No" Then
-                myFiford = "ACCOUNTNO"
+                myFindBy = "ACCOUNTNO"
                 myCheckString = ""
             End If
 
@@ -94,7 +94,7 @@ Partial Public Class frmCRMCustomers
             ' WHERE CUSTOMERNO LIKE ? OR SYSID LIKE ? ORDER BY CUSTOMERNO ASC", with both
             ' parameters set to "12%". That is a prefix match which returns the lowest matching
             ' number.
-            mySQLSTR = "SELECT TOP 1 * FROM s3CUSTOMER WHERE " & myFiford & " LIKE ? " & myCheckString & " ORDER BY " & myFiford & " ASC"
+            mySQLSTR = "SELECT TOP 1 * FROM s3CUSTOMER WHERE " & myFindBy & " LIKE ? " & myCheckString & " ORDER BY " & myFindBy & " ASC"
             Dim myFindCmd As New ADODB.Command
             myFindCmd.ActiveConnection = myDad.myConnection
             myFindCmd.CommandText = mySQLSTR
