@@ -14,13 +14,13 @@ Partial Public Class frmCustServ
         If tbMain.SelectedTabPage.Name = "tpJobs" Then
             ' The jobs page's first control must be a frmCustServJobs; any other control there
             ' makes this cast throw.
-            Dim tbectl As frmCustServJobs = CType(tbMain.SelectedTabPage.Controls.Item(0), frmCustServJobs)
+            Dim jobsForm As frmCustServJobs = CType(tbMain.SelectedTabPage.Controls.Item(0), frmCustServJobs)
             If e.Item.Name <> "barbttnNew" Or e.Item.Name <> "BarbttnUpdate" Then
                 For iAloop = 0 To RibbonControl.Items.Count - 1
                     ' While the jobs control is adding or updating a job, only the New and Update
                     ' buttons stay enabled, so the user has to finish that job before using any
                     ' other ribbon item. Otherwise every ribbon item is enabled again.
-                    If tbectl.blnNew = True Or tbectl.blnUpdate = True Then
+                    If jobsForm.blnNew = True Or jobsForm.blnUpdate = True Then
                         If RibbonControl.Items(iAloop).Name = "barbttnNew" Or RibbonControl.Items(iAloop).Name = "barbttnUpdate" Then
                             RibbonControl.Items(iAloop).Enabled = True
                         Else
