@@ -287,7 +287,7 @@ Partial Module s3GBCode
                     ' The element name is not cleared at end tags, so text is matched against the
                     ' most recently opened element. If Lat or Lon appears more than once, the last
                     ' value wins.
-                    ElementCurrentlyIn = XReader.Name.ToString
+                    ElementCurrentlyIn = XReader.Name
                 Case XmlNodeType.Text
 
                     If ElementCurrentlyIn = "Lat" Then
