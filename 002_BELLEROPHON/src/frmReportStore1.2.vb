@@ -262,7 +262,7 @@ Partial Public Class frmReportStore1
                     cmd.Connection = myDad.myOleConnection
                     ' OleDb binds ? markers by position, so the parameter name here is not matched
                     ' against the SQL.
-                    cmd.Parameters.AddWithValue("@rNAME", CStr(btnRenameRep.Text))
+                    cmd.Parameters.AddWithValue("@rNAME", btnRenameRep.Text)
                     cmd.ExecuteScalar()
                     GetReports()
                     Try
@@ -406,7 +406,7 @@ Partial Public Class frmReportStore1
 
         If Trim(btnCreateGroup.text) <> "" Then
             'Need to check if group exists already
-            myGroup = CStr(btnCreateGroup.Text)
+            myGroup = btnCreateGroup.Text
             ' The name is checked before a seed is taken, so a duplicate name uses no new id.
             If Not ReportGroupExists(myGroup) Then
                 Dim mySeed As Long
@@ -458,7 +458,7 @@ Partial Public Class frmReportStore1
             If Trim(btnRenameGroup.text) <> "" Then
                 Dim myGroup As String
                 'Need to check if group exists already
-                myGroup = CStr(btnRenameGroup.Text)
+                myGroup = btnRenameGroup.Text
                 ' Renaming a group to its own current name is refused, because its own row matches
                 ' the check.
                 If Not ReportGroupExists(myGroup) Then
