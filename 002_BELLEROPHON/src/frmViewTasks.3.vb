@@ -79,7 +79,7 @@ Partial Public Class frmViewTasks
             ' The inner join to AGALERTS means a task with no alert row never shows, and a task
             ' with several alerts shows once per alert. Doubled quotes keep a task type containing
             ' an apostrophe inside the SQL literal.
-            strSQL2 = strSQL2 & " AGALERTS ON AGTASKASSIGN.SYSTASKASSIGN = AGALERTS.SYSTASKASSIGN WHERE STASKTYPE = '" & Replace(CStr(cbTaskType.Text), "'", "''") & "'"
+            strSQL2 = strSQL2 & " AGALERTS ON AGTASKASSIGN.SYSTASKASSIGN = AGALERTS.SYSTASKASSIGN WHERE STASKTYPE = '" & Replace(cbTaskType.Text, "'", "''") & "'"
 
             ' Status and month clauses are appended before the view-specific clauses. Every clause
             ' starts with " and" so they can be chained in any order.
