@@ -134,7 +134,7 @@ Partial Public Class frmHelpdesk
         Try
             ' Late binding under Option Strict Off reads Text from any sender; a sender without
             ' Text throws and falls back to "Help".
-            ctrl = CType(sender, Object).text
+            ctrl = sender.text
         Catch ex As Exception
             ctrl = "Help"
         End Try
@@ -142,7 +142,7 @@ Partial Public Class frmHelpdesk
         If ctrl = "" Then ctrl = "Help"
 
         ' Help is looked up by form name and control name; the caption is only the text shown.
-        s3GBCode.ShowHelp(Me.Name, CType(sender, Object).Name, myDad, ctrl, Nothing)
+        s3GBCode.ShowHelp(Me.Name, sender.Name, myDad, ctrl, Nothing)
     End Sub
 
     ''' <summary>

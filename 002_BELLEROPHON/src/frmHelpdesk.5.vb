@@ -34,7 +34,7 @@ Partial Public Class frmHelpdesk
             'make up the user name and time
             myName = "(" & Strings.Format(Now(), "dd/MM/yyyy") & " at " & Strings.Format(Now, "HH:mm") & ")-" & UCase(GetUsername) & ": " & txtAddNotes.Text
             'add to Curren Notes text box
-            myNote = CStr(myName)
+            myNote = myName
             'adds the notes and a return carriage to the Current Details textbox
             txtNotes.Text += myNote + vbCrLf
             'scrolls the window to the bottom as new notes are added
