@@ -50,7 +50,7 @@ Partial Public Class frmReportFormula
             End If
             If Not myOperation.Field.Name = Nothing And bSuccess = False Then
                 bSuccess = True
-                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.Field.Name.ToString.Length)
+                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.Field.Name.Length)
                 myOperation.Field = Nothing
             End If
             ' A nested formula is found by its FormulaName and a statement by its StatementName.
@@ -69,7 +69,7 @@ Partial Public Class frmReportFormula
             ' removed is the length of its Name.
             If Not myOperation.opStaticValue.ID = 0 And bSuccess = False Then
                 bSuccess = True
-                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.opStaticValue.Name.ToString.Length)
+                txtCalc.Text = Mid(txtCalc.Text, 1, txtCalc.Text.Length - myOperation.opStaticValue.Name.Length)
                 myOperation.opStaticValue = Nothing
             End If
             If Not myOperation.Condition = Nothing And bSuccess = False Then

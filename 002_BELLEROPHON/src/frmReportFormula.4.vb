@@ -170,16 +170,16 @@ Partial Public Class frmReportFormula
 		Loop
 
 		If blnAdd = False Then
-			arrTempFormulae.Add(CType(myDocFormula, Object))
+			arrTempFormulae.Add(myDocFormula)
 		End If
 
 		' Hands the result back to whichever form opened this dialog: the formula dialog that
 		' opened it, or else the report form.
 		If myBrother Is Nothing Then
-			myMum.valDocFormula = CType(myDocFormula, frmReports2.DocFormula)
+			myMum.valDocFormula = myDocFormula
 
 		Else
-			myBrother.valDocFormula = CType(myDocFormula, frmReports2.DocFormula)
+			myBrother.valDocFormula = myDocFormula
 
 		End If
 	End Sub
