@@ -228,9 +228,9 @@ Partial Public Class frmCustServJobs
 
             ' Date uses the shared output format. Time is always 24-hour hours and minutes, for
             ' example 14:05.
-            lblDate.Text = Format(Now, s3GBCode.cnstDTBOUTFORMAT).ToString
+            lblDate.Text = Format(Now, s3GBCode.cnstDTBOUTFORMAT)
 
-            lblTime.Text = Format(Now, "HH:mm").ToString
+            lblTime.Text = Format(Now, "HH:mm")
 
         Else
 

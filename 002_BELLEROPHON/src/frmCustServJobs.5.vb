@@ -408,7 +408,7 @@ Partial Public Class frmCustServJobs
                     ' The last row whose "Customer No" matches wins. If no row matches,
                     ' iREQUESTFROM is saved as 0 and sREQTYPE as an empty string.
                     For iAloop = 0 To myCustTable.Rows.Count - 1
-                        DR = CType(myCustTable.Rows(iAloop), DataRow)
+                        DR = myCustTable.Rows(iAloop)
                         If DR.Item("Customer No") = lookupNo.EditValue Then
                             lngCustomer = CType(DR.Item("Customer No"), Long)
                             strCalledFrom = "Customer"

@@ -71,10 +71,10 @@ Partial Public Class frmCustServJobs
                         blnFound = False
                         Do While iBloop < myJobArray.Count
                             Dim myCurrentJobDetail As JobDetail = myJobArray(iBloop)
-                            If (Mid(myCombo.Name.ToString, 9) = myCurrentJobDetail.sMain) Then
+                            If (Mid(myCombo.Name, 9) = myCurrentJobDetail.sMain) Then
                                 blnFound = True
                                 If myCombo.Text <> myCurrentJobDetail.sSub Then
-                                    myMessage = "Changed the " & Mid(myCombo.Name.ToString, 9) & " FROM "
+                                    myMessage = "Changed the " & Mid(myCombo.Name, 9) & " FROM "
                                     myMessage = myMessage & CType(myJobArray(iBloop), JobDetail).sSub.ToString & " TO "
                                     myMessage = myMessage & myCombo.Text
 
@@ -98,12 +98,12 @@ Partial Public Class frmCustServJobs
                                 ' The notes are searched for an earlier "Added" entry so that
                                 ' repeated events do not log the same addition twice. The combo
                                 ' text becomes part of the Like pattern.
-                                If Not memoNotes.Text Like "*Added the " & Mid(myCombo.Name.ToString, 9) & " " & myCombo.Text & "*" Then
-                                    myMessage = "Added the " & Mid(myCombo.Name.ToString, 9) & " " & myCombo.Text
+                                If Not memoNotes.Text Like "*Added the " & Mid(myCombo.Name, 9) & " " & myCombo.Text & "*" Then
+                                    myMessage = "Added the " & Mid(myCombo.Name, 9) & " " & myCombo.Text
                                     strFinalMessage = "(" & Format(Now, cnstDTBOUTFORMAT) & " at " & Format(Now, "HH:mm") & ")-" & UCase(GetUser) & " " & myMessage
                                     memoNotes.Text = memoNotes.Text & strFinalMessage & vbNewLine
                                     Dim myJobDetailNewItem As New JobDetail
-                                    myJobDetailNewItem.sMain = Mid(myCombo.Name.ToString, 9)
+                                    myJobDetailNewItem.sMain = Mid(myCombo.Name, 9)
                                     myJobDetailNewItem.sSub = myCombo.Text
                                     myJobArray.Add(myJobDetailNewItem)
                                 End If
@@ -161,7 +161,7 @@ Partial Public Class frmCustServJobs
                     If iBloop < myTxtArray.Count Then
                         If myTxt.Text <> myTxtArray(iBloop) Then
                             ' The name is used from the 4th character on (first 3 dropped).
-                            myMessage = "Changed the " & Mid(myTxt.Name.ToString, 4) & " FROM "
+                            myMessage = "Changed the " & Mid(myTxt.Name, 4) & " FROM "
                             myMessage = myMessage & myTxtArray(iBloop).ToString & " TO "
                             myMessage = myMessage & myTxt.Text
 
@@ -171,7 +171,7 @@ Partial Public Class frmCustServJobs
                             memoNotes.Text = memoNotes.Text & strFinalMessage & vbNewLine
                         End If
                     Else
-                        myMessage = "Added the " & Mid(myTxt.Name.ToString, 4) & " " & myTxt.Text
+                        myMessage = "Added the " & Mid(myTxt.Name, 4) & " " & myTxt.Text
                         strFinalMessage = "(" & Format(Now, cnstDTBOUTFORMAT) & " at " & Format(Now, "HH:mm") & ")-" & UCase(GetUser) & " " & myMessage
                         memoNotes.Text = memoNotes.Text & strFinalMessage & vbNewLine
 
