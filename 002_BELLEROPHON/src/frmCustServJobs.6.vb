@@ -398,12 +398,10 @@ Partial Public Class frmCustServJobs
     ''' and throws.
     ''' </summary>
     Public Function GetDataField(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As String
-        Dim myData As String = ""
         mySQLString = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
         myexec.CommandText = mySQLString
         myexec.Connection = myDad.myOleConnection
-        myData = CType(myexec.ExecuteScalar, String)
-        Return myData
+        Return CType(myexec.ExecuteScalar, String)
     End Function
 
 #End Region

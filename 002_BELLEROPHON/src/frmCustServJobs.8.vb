@@ -116,9 +116,7 @@ Partial Public Class frmCustServJobs
         End Try
     End Sub
     Private Function SaveLastChanged(ByVal lastchange As Control) As String
-        Dim strLastChanged As String = ""
-        strLastChanged = lastchange.Name
-        Return strLastChanged
+        Return lastchange.Name
     End Function
     Private Sub txtJobDesc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJobDesc.LostFocus
         If (blnUpdate = True) Then
