@@ -120,14 +120,12 @@ Partial Public Class frmStockRanges
 
     Public Function getDISC(ByVal dType As String) As String
         Dim tmpCMD As New OleDb.OleDbCommand
-        Dim retStr As String = ""
         tmpCMD.Connection = myDad.myOleConnection
         tmpCMD.CommandText = "SELECT DISCOUNT from s3CROSSCHARGE where DIVISION=?"
         ' A Nothing division is sent as an empty string. If no row matches, ExecuteScalar returns
         ' Nothing and so does this function.
         tmpCMD.Parameters.AddWithValue("@DIVISION", If(dType, ""))
-        retStr = tmpCMD.ExecuteScalar
-        Return retStr
+        Return tmpCMD.ExecuteScalar
     End Function
 
     Private Sub bCHRemSuppInfo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bCHRemSuppInfo.ItemClick
