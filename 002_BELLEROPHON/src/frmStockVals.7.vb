@@ -448,15 +448,13 @@ Partial Public Class frmStockVals
     ''' </summary>
     Public Function getDefaultSupplier(ByVal stockID As Integer, Optional ByVal rangeID As Integer = 0) As Integer
         Dim objCommand As New OleDbCommand
-        Dim returnID As Integer = 0
 
         objCommand.Connection = myDad.myOleConnection
         objCommand.CommandText = "SELECT SSUPPID FROM S3STOCKSUPPS WHERE SSTOCKID = " & stockID & " AND SDEFAULT = 'TRUE'"
         If rangeID > 0 Then
             objCommand.CommandText = objCommand.CommandText & " AND SRANGEID = " & rangeID
         End If
-        returnID = s3GBCode.FixNullInt(objCommand.ExecuteScalar())
-        Return returnID
+        Return s3GBCode.FixNullInt(objCommand.ExecuteScalar())
 
     End Function
 
