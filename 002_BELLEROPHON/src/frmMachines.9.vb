@@ -236,9 +236,9 @@ Partial Public Class frmMachines
 
         ' stpWatch must already exist before this timer ticks. Elapsed.Hours wraps at 24. Example
         ' output: "Process Timer: 01:02:03:045".
-        Me.ProcessTimer.Text = "Process Timer: " & Format(Me.stpWatch.Elapsed.Hours, "00").ToString & ":" & Format(Me.stpWatch.Elapsed.Minutes, "00").ToString & ":" & _
-            Format(Me.stpWatch.Elapsed.Seconds, "00").ToString & ":" & _
-            Format(Me.stpWatch.Elapsed.Milliseconds, "000").ToString
+        Me.ProcessTimer.Text = "Process Timer: " & Format(Me.stpWatch.Elapsed.Hours, "00") & ":" & Format(Me.stpWatch.Elapsed.Minutes, "00") & ":" & _
+            Format(Me.stpWatch.Elapsed.Seconds, "00") & ":" & _
+            Format(Me.stpWatch.Elapsed.Milliseconds, "000")
 
     End Sub
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
