@@ -54,47 +54,47 @@ Partial Public Class frmReportStore
             ' read dates that way.
             mystring = mystring & Format(myJobsCommand.Fields("hESTJOBTIME").Value, "MM/dd/yyyy HH:mm:ss") & "', '"
 
-            Dim asd As Boolean
+            Dim priorityMatches As Boolean
             ' Each new priority takes any of three old codes; a code matching none falls through
             ' to priority 3.
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 45920 Or myJobsCommand.Fields("hPRIORITY").Value = 50215 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 45920 Or myJobsCommand.Fields("hPRIORITY").Value = 50215 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50274
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "1' ,'"
                 GoTo theplace
             End If
 
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 45923 Or myJobsCommand.Fields("hPRIORITY").Value = 50216 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 45923 Or myJobsCommand.Fields("hPRIORITY").Value = 50216 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50275
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "2' ,'"
                 GoTo theplace
             End If
 
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 45926 Or myJobsCommand.Fields("hPRIORITY").Value = 50217 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 45926 Or myJobsCommand.Fields("hPRIORITY").Value = 50217 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50276
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "3' ,'"
                 GoTo theplace
             End If
 
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 50212 Or myJobsCommand.Fields("hPRIORITY").Value = 50218 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 50212 Or myJobsCommand.Fields("hPRIORITY").Value = 50218 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50277
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "4' ,'"
                 GoTo theplace
             End If
 
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 50213 Or myJobsCommand.Fields("hPRIORITY").Value = 50219 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 50213 Or myJobsCommand.Fields("hPRIORITY").Value = 50219 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50278
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "5' ,'"
                 GoTo theplace
             End If
 
-            asd = myJobsCommand.Fields("hPRIORITY").Value = 50214 Or myJobsCommand.Fields("hPRIORITY").Value = 50220 Or _
+            priorityMatches = myJobsCommand.Fields("hPRIORITY").Value = 50214 Or myJobsCommand.Fields("hPRIORITY").Value = 50220 Or _
             myJobsCommand.Fields("hPRIORITY").Value = 50279
-            If (asd = True) Then
+            If (priorityMatches = True) Then
                 mystring = mystring & "6' ,'"
                 GoTo theplace
             End If
@@ -187,26 +187,26 @@ theplace:
 
             '1-new, 2-inprogress, 3-outsourced, 4-Closed
 
-            asd = myJobsCommand.Fields("hSTATUS").Value = 45929
-            If (asd = True) Then
+            priorityMatches = myJobsCommand.Fields("hSTATUS").Value = 45929
+            If (priorityMatches = True) Then
                 mystring = mystring & "1' ,'"
                 GoTo theplace2
             End If
 
-            asd = myJobsCommand.Fields("hSTATUS").Value = 45932
-            If (asd = True) Then
+            priorityMatches = myJobsCommand.Fields("hSTATUS").Value = 45932
+            If (priorityMatches = True) Then
                 mystring = mystring & "2' ,'"
                 GoTo theplace2
             End If
 
-            asd = myJobsCommand.Fields("hSTATUS").Value = 45935
-            If (asd = True) Then
+            priorityMatches = myJobsCommand.Fields("hSTATUS").Value = 45935
+            If (priorityMatches = True) Then
                 mystring = mystring & "3' ,'"
                 GoTo theplace2
             End If
 
-            asd = myJobsCommand.Fields("hSTATUS").Value = 14573010
-            If (asd = True) Then
+            priorityMatches = myJobsCommand.Fields("hSTATUS").Value = 14573010
+            If (priorityMatches = True) Then
                 mystring = mystring & "4','"
                 GoTo theplace2
             End If

@@ -166,9 +166,9 @@ Partial Public Class frmReportStore
             myOledbcommand2.Connection = myDad.myOleConnection
             myOledbcommand2.CommandText = mysql2
             myOledbcommand2.Parameters.AddWithValue("@legacyjobno", myRs.Fields("SYSID").Value.ToString)
-            Dim in2se As Integer
+            Dim updateResult As Integer
             Try
-                in2se = myOledbcommand2.ExecuteScalar
+                updateResult = myOledbcommand2.ExecuteScalar
             Catch ex As Exception
                 Throw
             End Try
