@@ -16,7 +16,7 @@ Partial Public Class frmMachines
     Private Sub GridView2_RowStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles GridView2.RowStyle
 
         Dim BkColor As Integer
-        Dim mooB As Long = 0
+        Dim detailIndex As Long = 0
 
 
         'try to make the mo screen the same color as all other components
@@ -35,24 +35,24 @@ Partial Public Class frmMachines
 
                 ' Scans every DETAIL row whose GROUP2 matches this grid row's GROUP1. For example,
                 ' matches with CUTstatus 2 then 3 give 3, which is green.
-                For mooB = 0 To Me.myDataSet.Tables("DETAIL").Rows.Count - 1
+                For detailIndex = 0 To Me.myDataSet.Tables("DETAIL").Rows.Count - 1
 
-                    If GridView2.GetRowCellValue(e.RowHandle, "GROUP1") = Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("GROUP2") Then
+                    If GridView2.GetRowCellValue(e.RowHandle, "GROUP1") = Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("GROUP2") Then
 
                         ' is this item CUT?
-                        If BkColor <= Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("CUTstatus") Then
-                            BkColor = Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("CUTstatus")
+                        If BkColor <= Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("CUTstatus") Then
+                            BkColor = Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("CUTstatus")
                         End If
 
                         ' is this item MISSING?
-                        If Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("MISSING") = True And _
-                                         Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("CUTstatus") = 1 Then
+                        If Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("MISSING") = True And _
+                                         Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("CUTstatus") = 1 Then
                             BkColor = 4
                         End If
 
                         ' is this item MISSING? and CUT?
-                        If Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("MISSING") = True And _
-                                         Me.myDataSet.Tables("DETAIL").Rows(mooB).Item("CUTstatus") = 2 Then
+                        If Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("MISSING") = True And _
+                                         Me.myDataSet.Tables("DETAIL").Rows(detailIndex).Item("CUTstatus") = 2 Then
                             BkColor = 5
                         End If
 
