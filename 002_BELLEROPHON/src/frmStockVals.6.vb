@@ -25,7 +25,7 @@ Partial Public Class frmStockVals
         Dim primeStatement As String = ""
         Dim OleSQLCmd As New OleDb.OleDbCommand           'Command to execute statement.
         Dim rsTemp As New ADODB.Recordset, rsTemp2 As New ADODB.Recordset
-        Dim borkedQuant As Long = 0
+        Dim orderedQuant As Long = 0
         Dim currDeliv As String = "sCURRENT"
         Dim dtPOs As New DataTable("POs")
         Dim accountedFor As Integer = 0
@@ -82,12 +82,12 @@ Partial Public Class frmStockVals
                     OleSQLCmd.CommandText() = OleSQLCmd.CommandText & " s3STOCKSUPPLIERS ON s3STOCKRANGECOSTING.SYSID = s3STOCKSUPPLIERS.sRANGECOSTID WHERE SSTOCKID = " & stockID & " AND SRANGEID = " & rangeID
 
                     'sum up p.O quants until is bigger than or equal to stock level
-                    borkedQuant = s3GBCode.FixNullInt(OleSQLCmd.ExecuteScalar)
-                    If borkedQuant < stockQuant Then
+                    orderedQuant = s3GBCode.FixNullInt(OleSQLCmd.ExecuteScalar)
+                    If orderedQuant < stockQuant Then
                         accountedFor = stockQuant - s3GBCode.FixNullInt(OleSQLCmd.ExecuteScalar)
                         errorLog = "Stock Item: " & s3GBCode.GetText("SOURCODE", "S3STOCKDESCRIPTION", "SSTOCKID = " & stockID, myDad) & " Range: " & s3GBCode.GetText("RRANGENAME", "S3RANGES", "SYSID = " & rangeID, myDad)
                         'Custom Errormessage
-                        If borkedQuant > 0 Then
+                        If orderedQuant > 0 Then
                             errorLog = "Number unaccounted for: " & accountedFor
                         Else
                             errorLog = " NO PURCHASE ORDER HISTORY. "
