@@ -71,26 +71,22 @@ Partial Public Class frmHRMaintHours
     End Sub
 
     Function GetDataField(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As String
-        Dim blah As String = ""
         ' myWhere is inserted as written, so callers must pass a complete condition with quotes
         ' already doubled. TOP 1 without ORDER BY gives whichever matching row the database
         ' returns first.
         mySQLString = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
         myExec.CommandText = mySQLString
         myExec.Connection = myDad.myOleConnection
-        blah = s3GBCode.FixNull(myExec.ExecuteScalar)
-        Return blah
+        Return s3GBCode.FixNull(myExec.ExecuteScalar)
     End Function
 
     Function GetDataLong(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As Long
-        Dim intKey As Long = 0
         ' The IS NOT NULL filter keeps a null key out of the result, because CType of DBNull to
         ' Long throws. If no row matches, ExecuteScalar returns Nothing, which converts to 0.
         mySQLString = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere & " AND " & myField & " IS NOT NULL"
         myExec.CommandText = mySQLString
         myExec.Connection = myDad.myOleConnection
-        intKey = CType(myExec.ExecuteScalar, Long)
-        Return intKey
+        Return CType(myExec.ExecuteScalar, Long)
     End Function
 
     Private Sub PopSchedAndTimes()
