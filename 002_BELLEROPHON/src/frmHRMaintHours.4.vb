@@ -25,14 +25,14 @@ Partial Public Class frmHRMaintHours
             ' the panel "pnlFriday".
             Select Case Mid(sender.name, 5, 3)
                 Case "Sta"
-                    pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 10).ToString)
+                    pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 10))
                 Case "Fin"
-                    pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 8).ToString)
+                    pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 8))
                 Case "Lun"
                     If Mid(sender.name, 10, 3) = "Sta" Then
-                        pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 15).ToString)
+                        pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 15))
                     Else
-                        pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 13).ToString)
+                        pnlDay = pnlTimes.Controls("pnl" + Mid(sender.name, 13))
                     End If
             End Select
 
@@ -43,10 +43,10 @@ Partial Public Class frmHRMaintHours
             Dim timeLunchFin As TimeEdit
 
             ' Mid(..., 4) drops "pnl", leaving the day name.
-            timeStart = pnlDay.Controls("timeStart" + Mid(pnlDay.Name, 4).ToString)
-            timeFin = pnlDay.Controls("timeFin" + Mid(pnlDay.Name, 4).ToString)
-            timeLunchStart = pnlDay.Controls("timeLunchStart" + Mid(pnlDay.Name, 4).ToString)
-            timeLunchFin = pnlDay.Controls("timeLunchFin" + Mid(pnlDay.Name, 4).ToString)
+            timeStart = pnlDay.Controls("timeStart" + Mid(pnlDay.Name, 4))
+            timeFin = pnlDay.Controls("timeFin" + Mid(pnlDay.Name, 4))
+            timeLunchStart = pnlDay.Controls("timeLunchStart" + Mid(pnlDay.Name, 4))
+            timeLunchFin = pnlDay.Controls("timeLunchFin" + Mid(pnlDay.Name, 4))
 
             ' The finish is corrected first, so the lunch limits below are checked against the
             ' corrected finish. Lunch start is then held between start and finish.

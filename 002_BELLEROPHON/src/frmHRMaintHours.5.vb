@@ -40,7 +40,7 @@ Partial Public Class frmHRMaintHours
                             ' so "chkMonday" gives "Monday" and matches only "pnlMonday". Renaming
                             ' either control breaks the pairing, and that day is then skipped
                             ' silently.
-                            If TypeOf pnlTimes.Controls(iBloop) Is DevExpress.XtraEditors.PanelControl And pnlTimes.Controls(iBloop).Name = "pnl" & Mid(myCHK.Name, 4).ToString Then
+                            If TypeOf pnlTimes.Controls(iBloop) Is DevExpress.XtraEditors.PanelControl And pnlTimes.Controls(iBloop).Name = "pnl" & Mid(myCHK.Name, 4) Then
 
                                 'GRAB THE PANEL CONTROL
                                 'GO THROUGH EACH TIME EDIT CONTROL
@@ -55,17 +55,17 @@ Partial Public Class frmHRMaintHours
                                         ' "timeLunchStart" & "Monday", for its column to be
                                         ' chosen.
                                         Select Case myWEEK.Name
-                                            Case "timeStart" & Mid(myPANEL.Name, 4).ToString
+                                            Case "timeStart" & Mid(myPANEL.Name, 4)
                                                 ' Mid(name, 4, 3) builds the column prefix from the
                                                 ' panel name: "pnlThursday" gives "Thu", so the
                                                 ' column is dThuSTART. Day names must keep their
                                                 ' first three letters equal to the column prefixes.
                                                 myExecString = "UPDATE agHRSTAFFHOURS SET d" & Mid(myPANEL.Name, 4, 3).ToString & "START=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
-                                            Case "timeFin" & Mid(myPANEL.Name, 4).ToString
+                                            Case "timeFin" & Mid(myPANEL.Name, 4)
                                                 myExecString = "UPDATE agHRSTAFFHOURS SET d" & Mid(myPANEL.Name, 4, 3).ToString & "FIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
-                                            Case "timeLunchStart" & Mid(myPANEL.Name, 4).ToString
+                                            Case "timeLunchStart" & Mid(myPANEL.Name, 4)
                                                 myExecString = "UPDATE agHRSTAFFHOURS SET d" & Mid(myPANEL.Name, 4, 3).ToString & "LUNCHSTART=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
-                                            Case "timeLunchFin" & Mid(myPANEL.Name, 4).ToString
+                                            Case "timeLunchFin" & Mid(myPANEL.Name, 4)
                                                 myExecString = "UPDATE agHRSTAFFHOURS SET d" & Mid(myPANEL.Name, 4, 3).ToString & "LUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                                         End Select
                                         myExec.CommandText = myExecString
@@ -199,7 +199,7 @@ Partial Public Class frmHRMaintHours
         ' "chkFriday" maps to "pnlFriday".
         For Me.iCloop = 0 To pnlTimes.Controls.Count - 1 Step 1
 
-            If TypeOf pnlTimes.Controls(iCloop) Is DevExpress.XtraEditors.PanelControl And pnlTimes.Controls(iCloop).Name = "pnl" & Mid(CStr(sender.name), 4).ToString Then
+            If TypeOf pnlTimes.Controls(iCloop) Is DevExpress.XtraEditors.PanelControl And pnlTimes.Controls(iCloop).Name = "pnl" & Mid(CStr(sender.name), 4) Then
                 For Me.iDloop = 0 To pnlTimes.Controls(iCloop).Controls.Count - 1 Step 1
                     pnlTimes.Controls(iCloop).Controls(iDloop).Enabled = sender.checked
                 Next
