@@ -93,11 +93,11 @@ Partial Public Class frmHRMaintHours
             ' Holds pending Times entries for weeks other than the one shown. The shown week is
             ' skipped here because it was already written from the on-screen controls above.
             For Me.iAloop = 0 To myTempArray.Count - 1 Step 1
-                Dim myWoot As Times
-                myWoot = CType(myTempArray.Item(iAloop), Times)
+                Dim myWeekTimes As Times
+                myWeekTimes = CType(myTempArray.Item(iAloop), Times)
                 'If the week isn't the selected week, make updates at logic gates
-                If myWoot.Week <> listWeek.SelectedValue Then
-                    If myWoot.MonChk = True Then
+                If myWeekTimes.Week <> listWeek.SelectedValue Then
+                    If myWeekTimes.MonChk = True Then
                         ' Each ticked day writes all four columns. Unticked days null all four, so
                         ' a day is never left half filled.
                         myExecString = "UPDATE agHRSTAFFHOURS SET dMONSTART=?, dMONFIN=?, dMONLUNCHSTART=?, dMONLUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
@@ -106,79 +106,79 @@ Partial Public Class frmHRMaintHours
                         ' Other weeks are written from stored values as date plus time in MM/dd/yy
                         ' HH:mm:ss. CDate throws on a value it cannot convert, and that ends up in
                         ' the Catch below.
-                        ExecWithParams(Format(CDate(myWoot.MonStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.MonFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.MonLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.MonLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.MonStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.MonFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.MonLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.MonLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET dMONSTART=NULL, dMONFIN=NULL, dMONLUNCHSTART=NULL, dMONLUNCHFIN=NULL  WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.TueChk = True Then
+                    If myWeekTimes.TueChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET  dTUESTART=?, dTUEFIN=?, dTUELUNCHSTART=?, dTUELUNCHFIN=?  WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.TueStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.TueFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.TueLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.TueLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.TueStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.TueFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.TueLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.TueLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET  dTUESTART=NULL, dTUEFIN=NULL, dTUELUNCHSTART=NULL, dTUELUNCHFIN=NULL WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.WedChk = True Then
+                    If myWeekTimes.WedChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET dWEDSTART=?, dWEDFIN=?, dWEDLUNCHSTART=?, dWEDLUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.WedStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.WedFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.WedLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.WedLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.WedStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.WedFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.WedLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.WedLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET dWEDSTART=NULL, dWEDFIN=NULL, dWEDLUNCHSTART=NULL, dWEDLUNCHFIN=NULL WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.ThurChk = True Then
+                    If myWeekTimes.ThurChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET  dTHUSTART=?, dTHUFIN=?, dTHULUNCHSTART=?, dTHULUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.ThurStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.ThurFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.ThurLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.ThurLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.ThurStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.ThurFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.ThurLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.ThurLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET  dTHUSTART=NULL, dTHUFIN=NULL, dTHULUNCHSTART=NULL, dTHULUNCHFIN=NULL WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.FriChk = True Then
+                    If myWeekTimes.FriChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET dFRISTART=?, dFRIFIN=?, dFRILUNCHSTART=?, dFRILUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.FriStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.FriFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.FriLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.FriLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.FriStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.FriFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.FriLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.FriLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET dFRISTART=NULL, dFRIFIN=NULL, dFRILUNCHSTART=NULL, dFRILUNCHFIN=NULL WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.SatChk = True Then
+                    If myWeekTimes.SatChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET dSATSTART=?, dSATFIN=?, dSATLUNCHSTART=?, dSATLUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.SatStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SatFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SatLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SatLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.SatStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SatFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SatLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SatLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET dSATSTART=NULL, dSATFIN=NULL, dSATLUNCHSTART=NULL, dSATLUNCHFIN=NULL WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
-                    If myWoot.SunChk = True Then
+                    If myWeekTimes.SunChk = True Then
                         myExecString = "UPDATE agHRSTAFFHOURS SET dSUNSTART=?, dSUNFIN=?, dSUNLUNCHSTART=?, dSUNLUNCHFIN=? WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(Format(CDate(myWoot.SunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SunFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SunLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWoot.SunLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(Format(CDate(myWeekTimes.SunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SunFin), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SunLunStart), "MM/dd/yy HH:mm:ss"), Format(CDate(myWeekTimes.SunLunFin), "MM/dd/yy HH:mm:ss"), CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     Else
                         myExecString = "UPDATE agHRSTAFFHOURS SET dSUNSTART=NULL, dSUNFIN=NULL, dSUNLUNCHSTART=NULL, dSUNLUNCHFIN=NULL  WHERE sDESC=? AND iWEEK=? AND sSTAFFID='-1'"
 
                         myExec.CommandText = myExecString
                         myExec.Connection = myDad.myOleConnection
-                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWoot.Week)
+                        ExecWithParams(CType(listTemplate.SelectedValue, DataRowView).Item("sDESC").ToString, myWeekTimes.Week)
                     End If
                 End If
             Next
