@@ -445,16 +445,13 @@ Partial Public Class frmHRMaintenance
     ''' iLEVELS FROM agHRTRAININGCOURSES WHERE SYSHRTRAININGCOURSES=42 AND iLEVELS IS NOT NULL.
     ''' </summary>
     Function GetDataDouble(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As Double
-        Dim lDouble As Double
-        lDouble = 0
         mySQLString = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere & " AND " & myField & " IS NOT NULL"
         myExec.CommandText = mySQLString
         myExec.Connection = myDad.myOleConnection
         ' With no matching row, ExecuteScalar gives Nothing, which VB converts to 0. The IS NOT
         ' NULL filter keeps DBNull out, so callers see 0 for a course with no group yet. This runs
         ' on the shared myExec, so any parameters still on it would be sent too.
-        lDouble = myExec.ExecuteScalar()
-        Return lDouble
+        Return myExec.ExecuteScalar()
 
     End Function
 
