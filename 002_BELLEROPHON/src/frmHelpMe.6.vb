@@ -361,13 +361,12 @@ Partial Public Class frmHelpMe
     '-----------------------------------------------------------------------------------'
 
     Function GetDataField(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As String
-        Dim myOleDbCommand As New OleDb.OleDbCommand(), si As String = ""
+        Dim myOleDbCommand As New OleDb.OleDbCommand()
         Dim ss As String
         ss = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
         myOleDbCommand.CommandText = ss
         myOleDbCommand.Connection = myDad.myOleConnection
-        si = myOleDbCommand.ExecuteScalar()
-        Return si
+        Return myOleDbCommand.ExecuteScalar()
     End Function
     '-----------------------------------------------------------------------------------'
 
