@@ -85,7 +85,7 @@ Partial Public Class frmHelpMe
                     ResetData()
 
                 Catch Excep As Exception
-                    cMsgBoxBig("Ok", "Ok", "There was an Error Saving your Request. Please contact Support." & vbCrLf & Excep.Message.ToString, "Error")
+                    cMsgBoxBig("Ok", "Ok", "There was an Error Saving your Request. Please contact Support." & vbCrLf & Excep.Message, "Error")
                 End Try
 
             End If
