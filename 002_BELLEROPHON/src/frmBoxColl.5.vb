@@ -221,7 +221,7 @@ Partial Public Class frmBoxColl
                             myCMD.Parameters.AddWithValue("@FOCOLLID", CLng(myBoxID))
                             myCMD.ExecuteScalar()
                         Catch ex As Exception
-                            s3GBCode.cMsgBoxOK("OK", ex.Message.ToString, "Error on Box Delete", True, True)
+                            s3GBCode.cMsgBoxOK("OK", ex.Message, "Error on Box Delete", True, True)
                         End Try
                     Next
                     'Refresh Boxes.
