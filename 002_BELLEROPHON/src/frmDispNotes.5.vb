@@ -423,9 +423,7 @@ Partial Public Class frmDispNotes
     End Sub
 
     Private Function IsCollectionOrd(ByVal myOrdNo As String) As Boolean
-        Dim myRET As Boolean = False
-        myRET = s3GBCode.GetBool("sCOLLECTION", "s3ORDERINFO", "sORDERID=" & myOrdNo, myDad)
-        Return myRET
+        Return s3GBCode.GetBool("sCOLLECTION", "s3ORDERINFO", "sORDERID=" & myOrdNo, myDad)
     End Function
 
 
