@@ -545,8 +545,7 @@ Partial Public Class frmManuCutList
     End Function
 
     Private Function getKBBType() As String
-        Dim val As String = cbKBB2.Text
-        Return val
+        Return cbKBB2.Text
     End Function
 
 End Class
