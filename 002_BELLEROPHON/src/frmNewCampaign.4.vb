@@ -196,10 +196,8 @@ Partial Public Class frmNewCampaign
         End Using
     End Function
     Public Function getDocumentName(ByRef taskID As Integer) As String
-        Dim docName As String
         myCMD.CommandText = "SELECT DOCUMENTNAME FROM AGTASKADMIN WHERE SYSTASKADMIN = " & taskID
-        docName = s3GBCode.FixNull(myCMD.ExecuteScalar)
-        Return docName
+        Return s3GBCode.FixNull(myCMD.ExecuteScalar)
     End Function
     Public Function assignTask(ByVal taskID As Integer) As Integer
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
