@@ -54,7 +54,7 @@ Partial Public Class frmIntakeAnalysisAdmin
         Dim invString As String = collString
         Dim delimStr As String = ","
         Dim delimiter As Char() = delimStr.ToCharArray()
-        Dim aMessage As String() = invString.Split(delimiter)
+        Dim itemIDs As String() = invString.Split(delimiter)
         Dim searchString As String
         Dim searchInt As Integer
 
@@ -85,20 +85,20 @@ Partial Public Class frmIntakeAnalysisAdmin
         End Select
 
 
-        For Each foo As String In aMessage
-            If Not foo = "" Then
+        For Each itemID As String In itemIDs
+            If Not itemID = "" Then
                 ' Each lookup table keeps its description in a different column. Order status uses
                 ' sDescription, customer types use DESCRIPTION, and the order-type levels use
                 ' lDesc.
                 Select Case table
                     Case "s3OrderStatus"
-                        searchString = GetText("sDescription", table, "sysID = " & foo, Me.myDad)
+                        searchString = GetText("sDescription", table, "sysID = " & itemID, Me.myDad)
                         searchInt = Combo.FindStringExact(searchString)
                     Case "S3CUSTOMERTYPES"
-                        searchString = GetText("DESCRIPTION", table, "sysID = " & foo, Me.myDad)
+                        searchString = GetText("DESCRIPTION", table, "sysID = " & itemID, Me.myDad)
                         searchInt = Combo.FindStringExact(searchString)
                     Case Else
-                        searchString = GetText("lDesc", table, "sysID = " & foo, Me.myDad)
+                        searchString = GetText("lDesc", table, "sysID = " & itemID, Me.myDad)
                         searchInt = Combo.FindStringExact(searchString)
                 End Select
 
