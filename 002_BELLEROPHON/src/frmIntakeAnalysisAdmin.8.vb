@@ -44,7 +44,7 @@ Partial Public Class frmIntakeAnalysisAdmin
             Exit Sub
         End If
         copy = False
-        Dim gcayn As Boolean = True
+        Dim proceed As Boolean = True
         Dim oleC As New System.Data.OleDb.OleDbCommand
         Dim s As String
         s = ""
@@ -56,12 +56,12 @@ Partial Public Class frmIntakeAnalysisAdmin
             s = "The division " & cbDivision.Text & " already has fields setup, please confirm that you wish to overwrite these fields with the fields from division " & lbCustTypes.SelectedValue & "?"
             ' A return of 1 is taken as Yes; any other answer cancels the copy.
             If cMsgBox("Yes", "No", s, "Cofirm", False, False) = 1 Then
-                gcayn = True
+                proceed = True
             Else
-                gcayn = False
+                proceed = False
             End If
         End If
-        If gcayn = True Then
+        If proceed = True Then
             Cursor.Current = Windows.Forms.Cursors.WaitCursor
             Dim sqlStr As String
             Dim DID As New Integer
