@@ -10,16 +10,16 @@ Partial Public Class frmHelpMe
     ''' </summary>
     Function GetUser() As String
         Dim myOleDbCommand As New OleDb.OleDbCommand
-        Dim pff As String = ""
+        Dim fullName As String = ""
         Try
             myOleDbCommand.CommandText = "SELECT sFORENAME + ' ' + sSURNAME AS NAME FROM agHELPDESKUSERS WHERE iUSERID=" & myDad.UserId.ToString
             myOleDbCommand.Connection = myDad.myOleConnection
-            pff = myOleDbCommand.ExecuteScalar
+            fullName = myOleDbCommand.ExecuteScalar
         Catch ex As Exception
             cMsgBoxOK("Ok", "User Name Not Found.", "Error")
         End Try
 
-        Return pff
+        Return fullName
     End Function
     '-----------------------------------------------------------------------------------'
 
@@ -301,15 +301,15 @@ Partial Public Class frmHelpMe
                 sMessg = sMessg & "Notes: " & txtNotes.Text & vbNewLine & vbNewLine
                 sMessg = sMessg & "To find out the status of this Job then contact the " & ComDept.Text & " Helpdesk quoting your Job No." & vbNewLine & vbNewLine
                 sMessg = sMessg & "Kind Regards, " & ComDept.Text & " Helpdesk" & vbNewLine
-                Dim justa As Object
+                Dim emailFooter As Object
                 Dim M As String = "SELECT sEMAILFOOTER FROM agHELPDESKMAINTENANCE WHERE iDEPTID=" & myDeptID.ToString
                 myOleDbCommand.CommandText = M
                 myOleDbCommand.Connection = myDad.myOleConnection
-                justa = myOleDbCommand.ExecuteScalar
+                emailFooter = myOleDbCommand.ExecuteScalar
                 ' ExecuteScalar gives Nothing when the department has no maintenance row, and then
                 ' no footer is added.
-                If Not justa Is Nothing Then
-                    sMessg = sMessg & FixNull(justa)
+                If Not emailFooter Is Nothing Then
+                    sMessg = sMessg & FixNull(emailFooter)
                 End If
                 Dim sFromEmail As String = ""
                 Dim myOleDbCommandK As New OleDb.OleDbCommand, pP As String
