@@ -22,16 +22,16 @@ Partial Public Class frmSupps
 
             ' The option list must hold at least four items in this order: 0 telesales, 1 VAT, 2
             ' create SO, 3 internal. A shorter list throws here and lands in the Catch.
-            If CType(clbSuppOpts.Items(0), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(0).CheckState = CheckState.Checked Then
                 supptelesales = True
             End If
-            If CType(clbSuppOpts.Items(1), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(1).CheckState = CheckState.Checked Then
                 suppvatable = True
             End If
-            If CType(clbSuppOpts.Items(2), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(2).CheckState = CheckState.Checked Then
                 suppcreateso = True
             End If
-            If CType(clbSuppOpts.Items(3), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(3).CheckState = CheckState.Checked Then
                 suppinternal = True
             End If
             ' Blanks are written back into the controls, so the screen shows exactly what was
@@ -191,16 +191,16 @@ Partial Public Class frmSupps
             Dim suppinternal As Boolean = False
             Dim suppcreateso As Boolean = False
 
-            If CType(clbSuppOpts.Items(0), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(0).CheckState = CheckState.Checked Then
                 supptelesales = True
             End If
-            If CType(clbSuppOpts.Items(1), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(1).CheckState = CheckState.Checked Then
                 suppvatable = True
             End If
-            If CType(clbSuppOpts.Items(2), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(2).CheckState = CheckState.Checked Then
                 suppcreateso = True
             End If
-            If CType(clbSuppOpts.Items(3), DevExpress.XtraEditors.Controls.CheckedListBoxItem).CheckState = CheckState.Checked Then
+            If clbSuppOpts.Items(3).CheckState = CheckState.Checked Then
                 suppinternal = True
             End If
             ' Same defaults as on insert, so an update never writes empty numbers, country or
