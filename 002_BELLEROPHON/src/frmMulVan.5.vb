@@ -26,11 +26,11 @@ Partial Public Class frmMulVan
         Next
 
         RefreshSprayList(lvSpray, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
-        RefreshSprayList(lvSprayDone, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpSpray.Value), "MM/dd/yyyy") & "')")
+        RefreshSprayList(lvSprayDone, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpSpray.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub dtpSpray_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RefreshSprayList(lvSprayDone, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpSpray.Value), "MM/dd/yyyy") & "')")
+        RefreshSprayList(lvSprayDone, "WHERE (s3FOROUTES.TYPE = 'SPRAYSHOP') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpSpray.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub tsViewBOM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -129,7 +129,7 @@ Partial Public Class frmMulVan
         Next
 
         RefreshSpecialList(lvSpecials, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
-        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpSpecials.Value), "MM/dd/yyyy") & "')")
+        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpSpecials.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub btnUndoSpec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -143,11 +143,11 @@ Partial Public Class frmMulVan
         Next
 
         RefreshSpecialList(lvSpecials, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
-        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpSpecials.Value), "MM/dd/yyyy") & "')")
+        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpSpecials.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub dtpSpecials_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpSpecials.Value), "MM/dd/yyyy") & "')")
+        RefreshSpecialList(lvSpecialsDone, "WHERE (s3FOROUTES.TYPE = 'SPECIALS') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpSpecials.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub btnMullDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -166,7 +166,7 @@ Partial Public Class frmMulVan
         RefreshMullionList(lvMull, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
         ' Marking jobs done changes both lists, so both are reloaded. The done list shows only
         ' jobs finished on the date in the picker.
-        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpMullions.Value), "MM/dd/yyyy") & "')")
+        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpMullions.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub btnUndoMull_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -180,11 +180,11 @@ Partial Public Class frmMulVan
         Next
 
         RefreshMullionList(lvMull, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 0 OR s3FOROUTES.STATUS = 1)")
-        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpMullions.Value), "MM/dd/yyyy") & "')")
+        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpMullions.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub dtpMullions_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(CDate(dtpMullions.Value), "MM/dd/yyyy") & "')")
+        RefreshMullionList(lvMullDone, "WHERE (s3FOROUTES.TYPE = 'MULLION') AND (s3FOROUTES.STATUS = 2) AND (s3FOROUTES.DATEDONE='" & Format(dtpMullions.Value, "MM/dd/yyyy") & "')")
     End Sub
 
     Private Sub btnMullCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
