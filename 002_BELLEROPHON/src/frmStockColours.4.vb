@@ -407,7 +407,7 @@ Partial Public Class frmStockColours
                     ' default item's row.
                     Dim NewCol As Long = s3GBCode.GetNewSeed(Me.myDad)
                     Dim NewColId As String = NewCol.ToString
-                    ChartSQL = "INSERT INTO s3STOCKCOLOURS (SYSID,sSTOCKID,sCOLOURID) VALUES (" & NewColId.ToString & "," & MainCode.ToString & "," & rsDefCol.Fields("sCOLOURID").Value.ToString & ")"
+                    ChartSQL = "INSERT INTO s3STOCKCOLOURS (SYSID,sSTOCKID,sCOLOURID) VALUES (" & NewColId & "," & MainCode.ToString & "," & rsDefCol.Fields("sCOLOURID").Value.ToString & ")"
                     DBCol.Connection = myDad.myOleConnection
                     DBCol.CommandText = ChartSQL
 
