@@ -184,7 +184,7 @@ Partial Public Class frmHRCalendar
                     ' The column caption is the day of the month. Captions past the month's
                     ' length, such as "31/2/2024", are not dates, so the cell is blanked by using
                     ' the same colour for text and background.
-                    dateAsString = e.Column.Caption.ToString & "/" & CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Month.ToString & "/" & CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Year.ToString
+                    dateAsString = e.Column.Caption & "/" & CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Month.ToString & "/" & CDate(gridviewCalendar.GetDataRow(e.RowHandle)("Date")).Year.ToString
                     Dim theDate As Date
                     If Not IsDate(dateAsString) Then
                         e.Appearance.BackColor = Color.WhiteSmoke
