@@ -63,7 +63,7 @@ Partial Public Class frmFactOrders2
 
     Private Sub dtpFrom_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpFrom.KeyDown
         ' Key value 13 is Enter.
-        If e.KeyValue = 13 Then btnRefreshList.PerformClick()
+        If e.KeyValue = Keys.Enter Then btnRefreshList.PerformClick()
     End Sub
 
     ''' <summary>
@@ -75,7 +75,7 @@ Partial Public Class frmFactOrders2
     End Sub
 
     Private Sub dtpTo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpTo.KeyDown
-        If e.KeyValue = 13 Then btnRefreshList.PerformClick()
+        If e.KeyValue = Keys.Enter Then btnRefreshList.PerformClick()
     End Sub
 
     Private Sub dtpTo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpTo.ValueChanged
@@ -505,7 +505,7 @@ Partial Public Class frmFactOrders2
         If txtFindOrder.Text <> "" Then
             Dim findID As Long
             ' A search runs only on Enter and only for a value that parses as a Long.
-            If e.KeyValue = 13 AndAlso Long.TryParse(txtFindOrder.Text, findID) Then
+            If e.KeyValue = Keys.Enter AndAlso Long.TryParse(txtFindOrder.Text, findID) Then
                 PopList("", "AND s3ORDERS.SYSID=" & findID.ToString, "", "")
             End If
         End If
