@@ -222,7 +222,7 @@ Partial Public Class frmMulVan
     ''' </summary>
     Private Sub txtFindOrder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFindOrder.KeyDown
         If Me.txtFindOrder.Text <> "" Then
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 Dim myOrderID As Long
                 If Long.TryParse(Me.txtFindOrder.Text, myOrderID) Then
                     Call PopList("", "AND s3ORDERS.SYSID=" & myOrderID.ToString, "", "")
