@@ -325,7 +325,7 @@ Partial Public Class frmPOMy
     ''' </summary>
     Private Sub txtFindPO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFindPO.KeyDown
         If Not txtFindPO.Text = "" Then
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 If CBpoSearch.Text = "P.O." Then
                     Dim myPONum As Long
                     If Long.TryParse(txtFindPO.Text, myPONum) Then
@@ -343,7 +343,7 @@ Partial Public Class frmPOMy
     End Sub
 
     Private Sub dtpFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpFrom.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             PopPOList("pDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "' AND pDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'", "")
         End If
     End Sub
@@ -357,7 +357,7 @@ Partial Public Class frmPOMy
     End Sub
 
     Private Sub dtpTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpTo.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             PopPOList("pDATE>='" & Format(dtpFrom.Value, "MM/dd/yyyy") & "' AND pDATE<='" & Format(dtpTo.Value, "MM/dd/yyyy") & "'", "")
         End If
     End Sub
