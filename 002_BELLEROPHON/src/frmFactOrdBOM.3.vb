@@ -315,7 +315,7 @@ Partial Public Class frmFactOrdBOM
     Private Sub UpdateDrawings()
         Dim orX, orY, maxX, maxY As Int32
         Dim xr As Double
-        Dim wdtntf, htntf, lX, lY As Int32
+        Dim scaledWidth, scaledHeight, lX, lY As Int32
 
         maxX = pbEdge.Size.Width
         maxY = pbEdge.Size.Height
@@ -334,14 +334,14 @@ Partial Public Class frmFactOrdBOM
 
         ' With X and Y both zero, xr is infinite and 0 * xr is NaN, so CInt raises.
         ' UpdateStructure's Catch then beeps and GetItemImage is never reached.
-        wdtntf = CInt(lX * xr)
-        htntf = CInt(lY * xr)
+        scaledWidth = CInt(lX * xr)
+        scaledHeight = CInt(lY * xr)
 
-        pbEdgeWood.Width = wdtntf
-        pbEdgeWood.Height = htntf
+        pbEdgeWood.Width = scaledWidth
+        pbEdgeWood.Height = scaledHeight
 
-        orX = pbEdge.Left + (maxX / 2 - (wdtntf / 2))
-        orY = pbEdge.Top + (maxY / 2 - (htntf / 2))
+        orX = pbEdge.Left + (maxX / 2 - (scaledWidth / 2))
+        orY = pbEdge.Top + (maxY / 2 - (scaledHeight / 2))
 
         pbEdgeWood.Top = orY
         pbEdgeWood.Left = orX
@@ -378,14 +378,14 @@ Partial Public Class frmFactOrdBOM
             xr = maxY * 0.75 / lY
         End If
 
-        wdtntf = CInt(lX * xr)
-        htntf = CInt(lY * xr)
+        scaledWidth = CInt(lX * xr)
+        scaledHeight = CInt(lY * xr)
 
-        pbGrooveWood.Width = wdtntf
-        pbGrooveWood.Height = htntf
+        pbGrooveWood.Width = scaledWidth
+        pbGrooveWood.Height = scaledHeight
 
-        orX = pbGroove.Left + (maxX / 2 - (wdtntf / 2))
-        orY = pbGroove.Top + (maxY / 2 - (htntf / 2))
+        orX = pbGroove.Left + (maxX / 2 - (scaledWidth / 2))
+        orY = pbGroove.Top + (maxY / 2 - (scaledHeight / 2))
 
         pbGrooveWood.Top = orY
         pbGrooveWood.Left = orX
