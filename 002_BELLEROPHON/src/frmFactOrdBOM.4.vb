@@ -9,7 +9,7 @@ Partial Public Class frmFactOrdBOM
         Dim SysStock As Integer        'the system stock in the edge or groove
         Dim StockCode As String   'the stock code for the actual edge component
         Dim I As Short
-        Dim Rus As Short
+        Dim edgeOrGroove As Short
         Dim myLabels() As Control
         Dim myLabel As LabelControl
         Dim myIndex As Short
@@ -17,10 +17,10 @@ Partial Public Class frmFactOrdBOM
 
 
         EG = ""
-        For Rus = 0 To 1 Step 1
-            If Rus = 0 Then
+        For edgeOrGroove = 0 To 1 Step 1
+            If edgeOrGroove = 0 Then
                 EG = "EDGE"
-            ElseIf Rus = 1 Then
+            ElseIf edgeOrGroove = 1 Then
                 EG = "GROOVE"
             End If
             For I = 0 To 3 Step 1
@@ -69,7 +69,7 @@ Partial Public Class frmFactOrdBOM
                     myLabel.Text = ""
                 End If
             Next I
-        Next Rus
+        Next edgeOrGroove
 
         ' All eight labels end up disabled and tinted so they read as display only.
         lbl_EDGE_1.Enabled = False
