@@ -121,13 +121,13 @@ Partial Public Class frmFactOrders2
 
     Private Function GetMatType(ByVal SysID As Long) As String
         Dim strProc As String = "SELECT TOP 1 sDESCRIPTION from s3MATERIALTYPE where SYSID=" & SysID.ToString
-        Dim foo As New OleDb.OleDbCommand
-        foo.Connection = myDad.myOleConnection
-        foo.CommandText = strProc
+        Dim matTypeCommand As New OleDb.OleDbCommand
+        matTypeCommand.Connection = myDad.myOleConnection
+        matTypeCommand.CommandText = strProc
         Try
             ' ExecuteScalar with no matching row gives Nothing, and only a thrown error gives "no
             ' data".
-            GetMatType = foo.ExecuteScalar
+            GetMatType = matTypeCommand.ExecuteScalar
         Catch ex As Exception
             GetMatType = "no data"
         End Try
