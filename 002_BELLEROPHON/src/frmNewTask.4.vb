@@ -213,19 +213,19 @@ Partial Public Class frmNewTask
 
         lsbTaskSearch.Items.Clear()
 
-        Dim csmr7 As New ADODB.Recordset
-        csmr7.ActiveConnection = myDad.myConnection
-        csmr7.Open("Select * from agJobRoles Where sTaskType = '" & lsbTaskType.SelectedValue & "' Order by sJobRole")
+        Dim rsJobRoles As New ADODB.Recordset
+        rsJobRoles.ActiveConnection = myDad.myConnection
+        rsJobRoles.Open("Select * from agJobRoles Where sTaskType = '" & lsbTaskType.SelectedValue & "' Order by sJobRole")
         lsbRoles.Items.Clear()
-        If Not csmr7.EOF Then
-            csmr7.MoveFirst()
-            While Not csmr7.EOF
-                lsbRoles.Items.Add(csmr7.Fields("sJobRole").Value)
-                csmr7.MoveNext()
+        If Not rsJobRoles.EOF Then
+            rsJobRoles.MoveFirst()
+            While Not rsJobRoles.EOF
+                lsbRoles.Items.Add(rsJobRoles.Fields("sJobRole").Value)
+                rsJobRoles.MoveNext()
             End While
             lsbRoles.SetSelected(0, False)
         End If
-        csmr7.Close()
+        rsJobRoles.Close()
         TextEdit7.Text = ""
         TextEdit8.Text = ""
         btnTaskFind.PerformClick()
@@ -341,18 +341,18 @@ Partial Public Class frmNewTask
         lsbTaskSearch.Items.Clear()
 
         'populate the roles list box
-        Dim csmr7 As New ADODB.Recordset
-        csmr7.ActiveConnection = myDad.myConnection
-        csmr7.Open("Select * from agJobRoles where sTaskType = '" & lsbTaskType.SelectedValue & "' Order by sJobRole")
+        Dim rsJobRoles As New ADODB.Recordset
+        rsJobRoles.ActiveConnection = myDad.myConnection
+        rsJobRoles.Open("Select * from agJobRoles where sTaskType = '" & lsbTaskType.SelectedValue & "' Order by sJobRole")
         lsbRoles.Items.Clear()
-        If Not csmr7.EOF Then
-            csmr7.MoveFirst()
-            While Not csmr7.EOF
-                lsbRoles.Items.Add(csmr7.Fields("sJobRole").Value)
-                csmr7.MoveNext()
+        If Not rsJobRoles.EOF Then
+            rsJobRoles.MoveFirst()
+            While Not rsJobRoles.EOF
+                lsbRoles.Items.Add(rsJobRoles.Fields("sJobRole").Value)
+                rsJobRoles.MoveNext()
             End While
         End If
-        csmr7.Close()
+        rsJobRoles.Close()
 
         If lsbTaskType.SelectedValue = "Campaign" Then
             LabelControl18.Visible = True
