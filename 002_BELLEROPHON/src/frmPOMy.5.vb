@@ -64,12 +64,12 @@ Partial Public Class frmPOMy
         If s3GBCode.cMsgBox("Yes", "No", "Order This Purchase Order?", "Confirm Order", False, False) <> 1 Then
             Exit Sub
         End If
-        Dim Prok As Boolean = True
+        Dim optionsOK As Boolean = True
         Cursor.Current = Cursors.WaitCursor
         If lboxOrderOpts.GetItemChecked(0) = True Then
             '///Print P.O.
             If Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
-                Prok = False
+                optionsOK = False
                 s3GBCode.cMsgBoxOK("Ok", "You do not have any installed Printers. Either install one or choose another Order Option.", "Printer Error", False, False)
             Else
                 Dim myDialog As New PrintDialog
@@ -77,7 +77,7 @@ Partial Public Class frmPOMy
                     Cursor.Current = Cursors.WaitCursor
                     CreateCrystalPO("PRINT", False)
                 Else
-                    Prok = False
+                    optionsOK = False
                 End If
             End If
         End If
@@ -87,7 +87,7 @@ Partial Public Class frmPOMy
                 Cursor.Current = Cursors.WaitCursor
                 CreateCrystalPO("EMAIL", False)
             Else
-                Prok = False
+                optionsOK = False
                 s3GBCode.cMsgBoxOK("Ok", "You do not have an Email Address assigned to your Staff Name. Either choose another Order Option or contact I.T. to assign you one.", "Email Error", False, False)
             End If
         End If
@@ -97,16 +97,16 @@ Partial Public Class frmPOMy
                 Cursor.Current = Cursors.WaitCursor
                 CreateCrystalPO("FAX", False)
             Else
-                Prok = False
+                optionsOK = False
                 s3GBCode.cMsgBoxOK("Ok", "You do not have any installed Printers/Lan Fax's. Either install one or choose another Order Option.", "Lan Fax Error", False, False)
             End If
 
         End If
         Try
-            ' Prok is False if any chosen option could not run (no printer, print dialog
+            ' optionsOK is False if any chosen option could not run (no printer, print dialog
             ' cancelled, no staff email); the status is then left unchanged even if another option
             ' already printed or emailed the P.O. bCreateErr True also leaves it unordered.
-            If Prok And bCreateErr = False Then
+            If optionsOK And bCreateErr = False Then
                 Cursor.Current = Cursors.WaitCursor
                 Dim CommandY As New OleDb.OleDbCommand
                 SQL = "UPDATE s3POMAIN SET pORDERED='Y',"
@@ -185,20 +185,20 @@ Partial Public Class frmPOMy
             ' The transaction type ID for the log is looked up by its description. It is only read
             ' when a levels row exists.
             CommandX.CommandText = "SELECT SYSSTOCKTRANSACTIONTYPE FROM AGSTOCKTRANSACTIONTYPE WHERE SDESC = 'PURCHASE ORDERS'"
-            Dim LoTypeR As New Recordset
-            LoTypeR.ActiveConnection = myDad.myConnection
+            Dim rsRangeLevels As New Recordset
+            rsRangeLevels.ActiveConnection = myDad.myConnection
 
             While Not StockRec.EOF
                 If s3GBCode.FixNullInt(StockRec.Fields("pSTOCKCRANGECOSTID").Value) <> 0 Then
-                    ' LoTypeR is reused for each line, so it must be closed before the next Open.
-                    LoTypeR.Open("SELECT * FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & StockRec.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & StockRec.Fields("sRANGEID").Value.ToString)
-                    If Not LoTypeR.EOF Then
-                        LoTypeR.MoveFirst()
-                        OldSL = LoTypeR.Fields("SCURRENT").Value
-                        OldAll = LoTypeR.Fields("SALLOCATED").Value
-                        oldInst = s3GBCode.FixNullInt(LoTypeR.Fields("SUNALLOCATED").Value)
+                    ' rsRangeLevels is reused for each line, so it must be closed before the next Open.
+                    rsRangeLevels.Open("SELECT * FROM s3STOCKRANGELEVELS WHERE sSTOCKID=" & StockRec.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & StockRec.Fields("sRANGEID").Value.ToString)
+                    If Not rsRangeLevels.EOF Then
+                        rsRangeLevels.MoveFirst()
+                        OldSL = rsRangeLevels.Fields("SCURRENT").Value
+                        OldAll = rsRangeLevels.Fields("SALLOCATED").Value
+                        oldInst = s3GBCode.FixNullInt(rsRangeLevels.Fields("SUNALLOCATED").Value)
                         newinst = oldInst
-                        OldSO = LoTypeR.Fields("SONORDER").Value
+                        OldSO = rsRangeLevels.Fields("SONORDER").Value
                         NewSL = OldSL
                         ' The log gets values worked out from the row just read, while the UPDATE
                         ' below adds to the column as stored. For example, pQTY 3 with PACKSIZE 12
@@ -207,7 +207,7 @@ Partial Public Class frmPOMy
                         RecvQty = StockRec.Fields("pQTY").Value * StockRec.Fields("PACKSIZE").Value
                         CreditLineID = CLng(CommandX.ExecuteScalar)
                     End If
-                    LoTypeR.Close()
+                    rsRangeLevels.Close()
                     ' This runs even when no levels row was found above; the UPDATE then matches
                     ' no row.
                     StockCmd = "UPDATE s3STOCKRANGELEVELS SET sONORDER=sONORDER + " & (StockRec.Fields("pQTY").Value * StockRec.Fields("PACKSIZE").Value).ToString & " WHERE sSTOCKID=" & StockRec.Fields("sSTOCKID").Value.ToString & " AND sRANGEID=" & StockRec.Fields("sRANGEID").Value.ToString
