@@ -145,7 +145,7 @@ Partial Public Class frmReportRelations
 
             mySelectedLinksTable = New DataTable("Selected Links")
 
-            Dim oleasd As OleDbDataAdapter
+            Dim oleAdapter As OleDbDataAdapter
             Dim s As String = ""
             ' Only links recorded in agREPORTFIELDSDET for this field come back, because the WHERE
             ' tests a column from that side of the outer join.
@@ -155,8 +155,8 @@ Partial Public Class frmReportRelations
                       "agREPORTFIELDSDET INNER JOIN agREPORTFIELDS ON agREPORTFIELDSDET.SYSREPORTFIELDS = agREPORTFIELDS.SYSREPORTFIELDS ON agREPORTLINKS.SYSREPORTLINKS = " & _
                       "agREPORTFIELDSDET.SYSREPORTLINKS WHERE agREPORTFIELDS.SYSREPORTFIELDS = " & iFieldID.ToString
 
-            oleasd = New OleDbDataAdapter(s, myDad.myOleConnection)
-            oleasd.Fill(mySelectedLinksTable)
+            oleAdapter = New OleDbDataAdapter(s, myDad.myOleConnection)
+            oleAdapter.Fill(mySelectedLinksTable)
 
             gridFieldLinks.DataSource = mySelectedLinksTable
 
@@ -183,9 +183,9 @@ Partial Public Class frmReportRelations
 
             myExecString = "SELECT * FROM agREPORTFIELDSPARAM WHERE SYSREPORTFIELDS=" & iFieldID.ToString
 
-            Dim oleasd As OleDbDataAdapter
-            oleasd = New OleDbDataAdapter(myExecString, myDad.myOleConnection)
-            oleasd.Fill(myFieldParametersTable)
+            Dim oleAdapter As OleDbDataAdapter
+            oleAdapter = New OleDbDataAdapter(myExecString, myDad.myOleConnection)
+            oleAdapter.Fill(myFieldParametersTable)
 
             gridFieldParameters.DataSource = myFieldParametersTable
 
