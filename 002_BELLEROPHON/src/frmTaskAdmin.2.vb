@@ -19,18 +19,18 @@ Partial Public Class frmTaskAdmin
         ' The count uses the same surname filter as the query; the recordset is opened and read
         ' only when at least one row matches, otherwise both lists stay empty.
         If (numFound("S3STAFF", "SURNAME", "surname like '%" & txtStaffSearch.Text.Replace("'", "''") & "%'")) > 0 Then
-            Dim Cmd7 As New ADODB.Recordset
-            Cmd7.ActiveConnection = myDad.myConnection
-            Cmd7.Open(SQL)
-            Cmd7.MoveFirst()
-            Do While Not Cmd7.EOF
+            Dim rsStaff As New ADODB.Recordset
+            rsStaff.ActiveConnection = myDad.myConnection
+            rsStaff.Open(SQL)
+            rsStaff.MoveFirst()
+            Do While Not rsStaff.EOF
                 ' lsbStaff holds the names and ListBoxControl1 the sysid at the same index, so
                 ' both must be filled and cleared together.
-                lsbStaff.Items.Add(Cmd7.Fields("name").Value.ToString)
-                ListBoxControl1.Items.Add(Cmd7.Fields("sysid").Value.ToString)
-                Cmd7.MoveNext()
+                lsbStaff.Items.Add(rsStaff.Fields("name").Value.ToString)
+                ListBoxControl1.Items.Add(rsStaff.Fields("sysid").Value.ToString)
+                rsStaff.MoveNext()
             Loop
-            Cmd7.Close()
+            rsStaff.Close()
         End If
     End Sub
     Private Sub BarButtonItem7_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem7.ItemClick
@@ -52,19 +52,19 @@ Partial Public Class frmTaskAdmin
         f.txtTaskEdit.Visible = False
         f.txtTaskEdit.Text = ""
         'populate the roles list
-        Dim Cmd7 As New ADODB.Recordset
-        Cmd7.ActiveConnection = myDad.myConnection
-        Cmd7.Open("Select * from agJobRoles Order by sJobRole")
+        Dim rsJobRoles As New ADODB.Recordset
+        rsJobRoles.ActiveConnection = myDad.myConnection
+        rsJobRoles.Open("Select * from agJobRoles Order by sJobRole")
         f.lsbRoles.Items.Clear()
         ' The EOF test skips MoveFirst when agJobRoles is empty, leaving the roles list empty.
-        If Not Cmd7.EOF Then
-            Cmd7.MoveFirst()
-            Do While Not Cmd7.EOF
-                f.lsbRoles.Items.Add(Cmd7.Fields("sJobRole").Value)
-                Cmd7.MoveNext()
+        If Not rsJobRoles.EOF Then
+            rsJobRoles.MoveFirst()
+            Do While Not rsJobRoles.EOF
+                f.lsbRoles.Items.Add(rsJobRoles.Fields("sJobRole").Value)
+                rsJobRoles.MoveNext()
             Loop
         End If
-        Cmd7.Close()
+        rsJobRoles.Close()
     End Sub
     Private Sub BarButtonItem8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem8.ItemClick
         'edit task
@@ -112,36 +112,36 @@ Partial Public Class frmTaskAdmin
     ''' number.
     ''' </summary>
     Function roleHasStaff(ByVal custID As Integer, ByVal roleID As Integer) As String
-        Dim Cmd5 As New ADODB.Recordset
-        Cmd5.ActiveConnection = myDad.myConnection
+        Dim rsRoleStaff As New ADODB.Recordset
+        rsRoleStaff.ActiveConnection = myDad.myConnection
         Dim SQL As String = "Select * from agCUSTSTAFFASSIGN where iCustID = " & custID & " and iRoleID = " & roleID
-        Cmd5.Open(SQL)
+        rsRoleStaff.Open(SQL)
         ' The count repeats the query's filter; the recordset is read only when it reports a
         ' match.
         If numFound("agCUSTSTAFFASSIGN", "staffID", "iCustID = " & custID & " and iRoleID = " & roleID) > 0 Then
-            Cmd5.MoveFirst()
-            roleHasStaff = Cmd5.Fields("staffID").Value.ToString
+            rsRoleStaff.MoveFirst()
+            roleHasStaff = rsRoleStaff.Fields("staffID").Value.ToString
         Else
             roleHasStaff = "Nothing Found"
         End If
-        Cmd5.Close()
+        rsRoleStaff.Close()
     End Function
     ''' <summary>
     ''' Returns escStaffID of the first assignment for this customer and role, or 0 when there is
     ''' none.
     ''' </summary>
     Function getEscID(ByVal custID As Integer, ByVal roleID As Integer) As Integer
-        Dim Cmd5 As New ADODB.Recordset
-        Cmd5.ActiveConnection = myDad.myConnection
+        Dim rsEscalation As New ADODB.Recordset
+        rsEscalation.ActiveConnection = myDad.myConnection
         Dim SQL As String = "Select * from agCUSTSTAFFASSIGN where iCustID = " & custID & " and iRoleID = " & roleID
-        Cmd5.Open(SQL)
-        If Cmd5.EOF Then
+        rsEscalation.Open(SQL)
+        If rsEscalation.EOF Then
             getEscID = 0
         Else
-            Cmd5.MoveFirst()
-            getEscID = Cmd5.Fields("escStaffID").Value
+            rsEscalation.MoveFirst()
+            getEscID = rsEscalation.Fields("escStaffID").Value
         End If
-        Cmd5.Close()
+        rsEscalation.Close()
     End Function
     Private Sub lbCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbCustomer.Click
         ' lbCustID holds the ID for each entry of lbCustomer at the same index, so matching the
@@ -290,16 +290,16 @@ Partial Public Class frmTaskAdmin
 
     End Sub
     Function getEmailAddress(ByVal userID As Integer) As String
-        Dim Cmd7 As New ADODB.Recordset
-        Cmd7.ActiveConnection = myDad.myConnection
-        Cmd7.Open("Select email from s3Staff where sysid = " & userID)
-        If Cmd7.EOF Then
-            Cmd7.Close()
+        Dim rsEmail As New ADODB.Recordset
+        rsEmail.ActiveConnection = myDad.myConnection
+        rsEmail.Open("Select email from s3Staff where sysid = " & userID)
+        If rsEmail.EOF Then
+            rsEmail.Close()
             Return ("No email address found")
         End If
-        Cmd7.MoveFirst()
-        Dim email As Object = Cmd7.Fields("email").Value
-        Cmd7.Close()
+        rsEmail.MoveFirst()
+        Dim email As Object = rsEmail.Fields("email").Value
+        rsEmail.Close()
         If IsDBNull(email) Then Return ("No email address found")
         Return email
 
