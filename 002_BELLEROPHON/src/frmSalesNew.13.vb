@@ -317,7 +317,7 @@ Partial Public Class frmSalesNew
                             lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(10).Text = txtWtopLen.Text
                             lviewItems.SelectedItems(0).SubItems(21).Text = txtWtopDepth.Text
                             lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(15).Text = txtWtopDepth.Text
-                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(11).Text = Format(CDbl(dARRIVALDATE), "0.00")
+                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(11).Text = Format(dARRIVALDATE, "0.00")
                             lviewItems.SelectedItems(0).SubItems(11).Text = "Y"
 
                             If txtItemRange.Text = "" Then
@@ -356,7 +356,7 @@ Partial Public Class frmSalesNew
                                 lviewItems.SelectedItems(0).SubItems(17).Text = CStr(arrITEMDECENDHAND(cboxItemDecHand.SelectedIndex).SYSID)
                             End If
                             btnUpdateItem.Enabled = False
-                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(12).Text = Format(CDbl(myDiscount), "0.00")
+                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(12).Text = Format(myDiscount, "0.00")
                             UpdateItem(lviewItems.SelectedItems(0).SubItems(18).Text, myDiscount, dARRIVALDATE)
                             If myDiscount <> 0 Then
                                 dVATValue = dVATValue + (myDiscount / 100 * GetVATValue("s3EXTERNAL", "eVALUE", "eCODE='STD'"))
@@ -367,13 +367,13 @@ Partial Public Class frmSalesNew
                             If bCalcPrices Then
                                 If Not IsFOC() Then
                                     If lblITEMTYPEID.Text = "18" Then
-                                        UpdateData("s3ORDERPRICE", "sCARR", CDbl(myTotalAss).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sFURN", CDbl(myTotalPrice).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sAPPL", CDbl(myTotalCarr).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sCARR", myTotalAss.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sFURN", myTotalPrice.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sAPPL", myTotalCarr.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                                     Else
-                                        UpdateData("s3ORDERPRICE", "sFURN", CDbl(myTotalPrice).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sAPPL", CDbl(myTotalCarr).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
-                                        UpdateData("s3ORDERPRICE", "sCARR", CDbl(myTotalAss).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sFURN", myTotalPrice.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sAPPL", myTotalCarr.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
+                                        UpdateData("s3ORDERPRICE", "sCARR", myTotalAss.ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), "sORDERNO=" & iOrdNo)
                                     End If
                                 End If
                             End If

@@ -402,11 +402,11 @@ Partial Public Class frmSalesNew
             Call UpdateData("s3ORDERPRICE", "sSOLIDSURFv", ConvMinusIndex(CShort(cboxVATSolidSurf.SelectedIndex)).ToString, "sORDERNO=" & iOrdNo)
             Call UpdateData("s3ORDERPRICE", "sAPPLEXVAT", NumericValue(txtNonVATAppl.Text), "sORDERNO=" & iOrdNo)
             Call UpdateData("s3ORDERPRICE", "sAPPLEXVATv", ConvMinusIndex(CShort(cboxNonVATAppl.SelectedIndex)).ToString, "sORDERNO=" & iOrdNo)
-            Call UpdateData("s3ORDERPRICE", "sOVERIDE", "'" & CBool(chkOverrideVAT.Checked).ToString & "'", "sORDERNO=" & iOrdNo)
+            Call UpdateData("s3ORDERPRICE", "sOVERIDE", "'" & chkOverrideVAT.Checked.ToString & "'", "sORDERNO=" & iOrdNo)
             If chkOverrideVAT.Checked = True Then
                 Call UpdateData("s3ORDERPRICE", "sOVERIDEVAT", NumericValue(txtOverrideVAT.Text), "sORDERNO=" & iOrdNo)
             Else
-                Call UpdateData("s3ORDERPRICE", "sOVERIDEVAT", CStr("0.00"), "sORDERNO=" & iOrdNo)
+                Call UpdateData("s3ORDERPRICE", "sOVERIDEVAT", "0.00", "sORDERNO=" & iOrdNo)
             End If
             Call UpdateData("s3ORDERPRICE", "sUSERMOD", Str(myDad.UserId), "sORDERNO=" & iOrdNo)
             Call UpdateData("s3ORDERPRICE", "sUSERDATE", "'" & Format(Now, "MM/dd/yyyy") & "'", "sORDERNO=" & iOrdNo)

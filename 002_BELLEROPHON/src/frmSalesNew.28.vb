@@ -358,7 +358,7 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
 
             End If
 
-            rtemp2 = CDbl(rInvTot) + CDbl(rVAT)
+            rtemp2 = rInvTot + rVAT
 
             Me.txtInvGTot.Text = Format(rtemp2, "0.00")
             rEmpDisc = CDbl(Me.txtTotList.Text) - CDbl(Me.txtTotDisc.Text)

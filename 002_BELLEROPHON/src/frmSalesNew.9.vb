@@ -112,7 +112,7 @@ Partial Public Class frmSalesNew
             Try
                 dSubTypePrice = GetID("SYSSTOCKSUBTYPES", "s3STOCKDESCRIPTION", "sSTOCKID=" & myStockID)
                 ' An item with no subtype (ID 0) adds nothing.
-                myCheck = CBool(Not (dSubTypePrice = 0))
+                myCheck = Not (dSubTypePrice = 0)
                 If myCheck Then
                     AddSubTypePrice = GetDouble("fCOST", "agSTOCKSUBTYPES", "SYSSTOCKSUBTYPES=" & dSubTypePrice.ToString, myDad)
                 End If
@@ -120,11 +120,11 @@ Partial Public Class frmSalesNew
                 AddSubTypePrice = 0
             End Try
         End If
-        myCheck = CBool(Not (myHand = ""))
+        myCheck = Not (myHand = "")
         If myCheck Then
             ' Handing only scales a cost that is already non-zero, so handing on its own never
             ' creates a price.
-            myCheck = CBool(Not (AddSubTypePrice = 0))
+            myCheck = Not (AddSubTypePrice = 0)
             If myCheck Then
                 ' Starting at 1 keeps the cost unchanged if the multiplier lookup throws.
                 iHand = 1
@@ -132,7 +132,7 @@ Partial Public Class frmSalesNew
                     iHand = GetDouble("fMULTIPLIER", "s3ORDERDECORENDHAND", "dCODE='" & EscapeQuotes(myHand) & "'", myDad)
                 Catch exHand As Exception
                 End Try
-                myCheck = CBool(Not (iHand = 0))
+                myCheck = Not (iHand = 0)
                 If myCheck Then
                     AddSubTypePrice = AddSubTypePrice * iHand
                 End If
@@ -265,7 +265,7 @@ Partial Public Class frmSalesNew
     ''' The tab can only change while a new order is being entered or an order number is shown.
     ''' </summary>
     Private Sub tcNewOrder_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tcNewOrder.Selecting
-        If myNewMode Or CBool(Not (lblORDERNO.Text = "")) Then
+        If myNewMode Or Not (lblORDERNO.Text = "") Then
             'Order is selected or a new order is being entered so allow the tab to be changed
         Else
             'no order is selected, so cancel the tab change
