@@ -126,7 +126,7 @@ Partial Public Class frmSalesNew
     End Sub
 
     Private Sub tbWtopCopy_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbWtopCopy.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Return Then
             If tbWtopCopy.Text <> "" Then
                 btWtopCopy.PerformClick()
             End If
@@ -167,7 +167,7 @@ Partial Public Class frmSalesNew
         If iDD <> 0 Then tbCopyDraw.Text = iDD
     End Sub
     Private Sub tbDefDoorCopy_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbDefDoorCopy.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Return Then
             If tbDefDoorCopy.Text <> "" Then
                 btDefDoorCopy.PerformClick()
             End If
@@ -179,7 +179,7 @@ Partial Public Class frmSalesNew
     End Sub
 
     Private Sub tbDefDrawerCopy_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbDefDrawerCopy.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Return Then
             If tbDefDrawerCopy.Text <> "" Then
                 btDefDrawerCopy.PerformClick()
             End If
