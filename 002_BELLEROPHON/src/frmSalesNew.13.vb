@@ -84,7 +84,7 @@ Partial Public Class frmSalesNew
         Dim lValue, lValue2, lStockID As Long
         Dim dTemp, dVATValue As Double
         Dim iNewHand As Long
-        Dim dARRIVALDATE As Double
+        Dim dListPrice As Double
         Dim dWT_LEN, dWTOPDEPTH, dWorkValue2, dTemp2 As Double
         Dim cSplitChars() As Char
 
@@ -190,7 +190,7 @@ Partial Public Class frmSalesNew
 
                         If Not bResetRanges And sResult = "OK" And Not bErrorFound Then
                             lStockID = CLng(lblSTOCKID.Text)
-                            dARRIVALDATE = CDbl(lblListPrice.Text)
+                            dListPrice = CDbl(lblListPrice.Text)
 
                             'Get New Handles
                             If lblITEMTYPEID.Text = "1" Or lblITEMTYPEID.Text = "12" Then
@@ -247,21 +247,21 @@ Partial Public Class frmSalesNew
                             If lblITEMTYPEID.Text = "14" Then   'Remove Wtop Length * Price
                                 sCurrentHand = getWorktopType(lblSTOCKID.Text)
                                 If sCurrentHand = "L" Then
-                                    dWorkValue2 = dARRIVALDATE
+                                    dWorkValue2 = dListPrice
                                     dTemp2 = CDbl(txtWtopLen.Text)
-                                    dARRIVALDATE = dWorkValue2 * dTemp2
+                                    dListPrice = dWorkValue2 * dTemp2
                                 End If
                                 If sCurrentHand = "A" Then
-                                    dTemp = dARRIVALDATE
+                                    dTemp = dListPrice
                                     dWT_LEN = CDbl(txtWtopLen.Text)
                                     dWTOPDEPTH = CDbl(txtWtopDepth.Text)
-                                    dARRIVALDATE = dTemp * (dWT_LEN * dWTOPDEPTH)
+                                    dListPrice = dTemp * (dWT_LEN * dWTOPDEPTH)
                                 End If
                             End If
-                            dARRIVALDATE = dARRIVALDATE + AddSwapItemPrice(lblSTOCKID.Text, cboxItemDecEnd.Text, cboxItemDecHand.Text, txtItemRange.Text)
+                            dListPrice = dListPrice + AddSwapItemPrice(lblSTOCKID.Text, cboxItemDecEnd.Text, cboxItemDecHand.Text, txtItemRange.Text)
 
                             'Calc Discount
-                            myDiscount = GetItemDiscount(lblCUSTID.Text, lblITEMTYPEID.Text, dARRIVALDATE)
+                            myDiscount = GetItemDiscount(lblCUSTID.Text, lblITEMTYPEID.Text, dListPrice)
 
                             'Use this if Item is a Work Top
                             If lblITEMTYPEID.Text = "14" Then
@@ -271,20 +271,20 @@ Partial Public Class frmSalesNew
                                 If myDiscount <> 0 Then
                                     myTotalCarr = myTotalCarr + (Format(myDiscount, "0.00") * CDbl(txtQty.Text))
                                 Else
-                                    myTotalCarr = myTotalCarr + (dARRIVALDATE * CDbl(txtQty.Text))
+                                    myTotalCarr = myTotalCarr + (dListPrice * CDbl(txtQty.Text))
                                 End If
                             ElseIf lblITEMTYPEID.Text = "18" Then
                                 'Work out Assembly Discount
                                 If myDiscount <> 0 Then
                                     myTotalAss = myTotalAss + (Format(myDiscount, "0.00") * CDbl(txtQty.Text))
                                 Else
-                                    myTotalAss = myTotalAss + (dARRIVALDATE * CDbl(txtQty.Text))
+                                    myTotalAss = myTotalAss + (dListPrice * CDbl(txtQty.Text))
                                 End If
                             Else
                                 If myDiscount <> 0 Then
                                     myTotalPrice = myTotalPrice + (Format(myDiscount, "0.00") * CDbl(txtQty.Text))
                                 Else
-                                    myTotalPrice = myTotalPrice + (dARRIVALDATE * CDbl(txtQty.Text))
+                                    myTotalPrice = myTotalPrice + (dListPrice * CDbl(txtQty.Text))
                                 End If
                             End If
 
@@ -317,7 +317,7 @@ Partial Public Class frmSalesNew
                             lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(10).Text = txtWtopLen.Text
                             lviewItems.SelectedItems(0).SubItems(21).Text = txtWtopDepth.Text
                             lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(15).Text = txtWtopDepth.Text
-                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(11).Text = Format(dARRIVALDATE, "0.00")
+                            lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(11).Text = Format(dListPrice, "0.00")
                             lviewItems.SelectedItems(0).SubItems(11).Text = "Y"
 
                             If txtItemRange.Text = "" Then
@@ -357,7 +357,7 @@ Partial Public Class frmSalesNew
                             End If
                             btnUpdateItem.Enabled = False
                             lvItemsPrice.Items(lviewItems.SelectedItems(0).Index).SubItems(12).Text = Format(myDiscount, "0.00")
-                            UpdateItem(lviewItems.SelectedItems(0).SubItems(18).Text, myDiscount, dARRIVALDATE)
+                            UpdateItem(lviewItems.SelectedItems(0).SubItems(18).Text, myDiscount, dListPrice)
                             If myDiscount <> 0 Then
                                 dVATValue = dVATValue + (myDiscount / 100 * GetVATValue("s3EXTERNAL", "eVALUE", "eCODE='STD'"))
                             Else

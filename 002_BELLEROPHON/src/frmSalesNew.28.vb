@@ -197,7 +197,7 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
         Dim rVAT As Double
         Dim rInvTot As Double
         Dim rTemp As Double
-        Dim rtemp2 As Double
+        Dim rGrandTot As Double
         Dim rSTD As Double
         Dim rRED As Double
         Dim rZERO As Double
@@ -236,7 +236,7 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
             rVAT = 0.0
             rTemp = 0.0
             rDisc = 0.0
-            rtemp2 = 0.0
+            rGrandTot = 0.0
             rlist = 0.0
             rEmpDisc = 0.0
             rGross = 0.0
@@ -358,9 +358,9 @@ REM UPDATE THE TABLE WITH THE ITEM GOES AGAINST
 
             End If
 
-            rtemp2 = rInvTot + rVAT
+            rGrandTot = rInvTot + rVAT
 
-            Me.txtInvGTot.Text = Format(rtemp2, "0.00")
+            Me.txtInvGTot.Text = Format(rGrandTot, "0.00")
             rEmpDisc = CDbl(Me.txtTotList.Text) - CDbl(Me.txtTotDisc.Text)
             ' Margin is the goods total minus (total list - total discount). For example, goods
             ' 1000, list 900 and discount 150 give 1000 - 750 = 250.

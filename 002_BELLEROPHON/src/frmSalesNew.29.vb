@@ -18,7 +18,7 @@ Partial Public Class frmSalesNew
     ''' </summary>
     Private Sub btnLUOrderStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLUOrderStatus.Click
 
-        Dim myDatery As Date
+        Dim dActDelDate As Date
         Dim iID As Long
         Dim sLevel2 As String
         Dim sDelList As String
@@ -82,12 +82,12 @@ Partial Public Class frmSalesNew
                             If bAllowUp = True Then
                                 ' The picker's result must be a date string, since it is converted
                                 ' straight to a Date.
-                                myDatery = sDelList
-                                txtActDelDate.Text = myDatery
+                                dActDelDate = sDelList
+                                txtActDelDate.Text = dActDelDate
                                 If pCollectDate.Visible = True Then
                                     ' Collection is fixed at 28 days after delivery. A delivery on
                                     ' day 1 gives a collection on day 29.
-                                    txtCollectDate.Text = myDatery.AddDays(28)
+                                    txtCollectDate.Text = dActDelDate.AddDays(28)
                                 End If
                             End If
                             ' A cancelled picker leaves sDelList empty. The order then stays as it
@@ -96,7 +96,7 @@ Partial Public Class frmSalesNew
                             If bAllowUp = True Then
                                 ' The route is booked before any order field is written, so a
                                 ' failure here leaves the stored order unchanged.
-                                OrderSchedRoutes(myDatery, False)
+                                OrderSchedRoutes(dActDelDate, False)
 
                                 'Code to check that, if this is a HOLD order, that the Status is set to something else if now Actual Delivery Age.
 

@@ -58,21 +58,21 @@ Partial Public Class frmSalesNew
     End Sub
 
     Private Sub btnLUOrderProgress_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnLUOrderProgress.Click
-        Dim iDum As Long
+        Dim iLookupID As Long
         Dim sOldOrdProg As String
 
         ' Tests User Permissions
         If s3GBCode.CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then Exit Sub
 
 
-        iDum = 0
+        iLookupID = 0
         ' Saved before the lookup because the lookup is given the text box itself.
         sOldOrdProg = Me.txtOrdProgress.Text
 
-        iDum = ShowLookUp("SELECT oDESCRIPTION,SYSID FROM s3ORDERPROGRESS ORDER BY oORDER ASC", "Order Progress,ID", Me.txtOrdProgress)
+        iLookupID = ShowLookUp("SELECT oDESCRIPTION,SYSID FROM s3ORDERPROGRESS ORDER BY oORDER ASC", "Order Progress,ID", Me.txtOrdProgress)
         ' Zero means nothing was chosen, so progress and history stay unchanged.
-        If iDum <> 0 Then
-            iOrderProgressID = iDum
+        If iLookupID <> 0 Then
+            iOrderProgressID = iLookupID
             UpdateData("s3ORDERS", "ORDPROGRESS", iOrderProgressID.ToString, "SYSID=" & iOrdNo)
             UpdateUserModified()
             GetUserUpdateInfo()
@@ -416,7 +416,7 @@ Partial Public Class frmSalesNew
 
 
     Private Sub btnLUOutlets_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLUOutlets.Click
-        Dim iDum As Long = 0
+        Dim iLookupID As Long = 0
 
         Dim sSQL As String = ""
 
@@ -431,10 +431,10 @@ Partial Public Class frmSalesNew
                & "s3STAFF ON s3STAFFOUTLETS.sSTAFFOUTLETID = s3STAFF.RETAILOUTLET WHERE (s3STAFF.USERid =" & Str(myDad.UserId) & ")"
 
         ' The third column, the outlet ID, is the value returned.
-        iDum = ShowLookUp(sSQL, "Outlet,Code Required,ID", Me.txtOutlet)
+        iLookupID = ShowLookUp(sSQL, "Outlet,Code Required,ID", Me.txtOutlet)
 
-        If Not iDum = 0 Then
-            Me.lblOUTLETID.Text = iDum
+        If Not iLookupID = 0 Then
+            Me.lblOUTLETID.Text = iLookupID
             ' Only in new mode is the outlet saved at once and the security code marked as used.
             If myNewMode = True Then
                 UpdateData("s3ORDERS", "SALESOUTLET", Me.lblOUTLETID.Text, "SYSID=" & iOrdNo)
