@@ -111,13 +111,13 @@ Partial Public Class frmStockRecordsBAK
                     UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "SYSID =" & lLocSYSID.Text, lLocLev.Text)
                     UpdateColourCurrentLevel()
                 Case "lrMax"
-                    CheckAndUpdate("sMAX", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrMax.Text)
+                    CheckAndUpdate("sMAX", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrMax.Text)
                 Case "lrMin"
-                    CheckAndUpdate("sMIN", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrMin.Text)
+                    CheckAndUpdate("sMIN", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrMin.Text)
                 Case "lrCur"
                     If myDad.SecClear >= 8 Then
                         If s3GBCode.cMsgBox("Yes", "No", "Current location level will be adjusted to reflect change.", "Do you wish to continue?", False, False) = 1 Then
-                            CheckAndUpdate("sCURRENT", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrCur.Text)
+                            CheckAndUpdate("sCURRENT", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrCur.Text)
 
 
                             Dim iOld As Integer = Val(lOldText)
@@ -139,7 +139,7 @@ Partial Public Class frmStockRecordsBAK
                     End If
                 Case "lrAlloc"
                     If myDad.SecClear >= 8 Then
-                        CheckAndUpdate("sALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrAlloc.Text)
+                        CheckAndUpdate("sALLOCATED", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrAlloc.Text)
 
                         UpdateRangeCurrentLevel()
                     Else
@@ -148,7 +148,7 @@ Partial Public Class frmStockRecordsBAK
                     End If
                 Case "lrOnOrd"
                     If myDad.SecClear >= 8 Then
-                        CheckAndUpdate("sONORDER", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text.ToString, iStockSYSCODE.ToString, lrOnOrd.Text)
+                        CheckAndUpdate("sONORDER", lvRangeLevels.Items(lvRangeLevels.SelectedItems(0).Index).SubItems(2).Text, iStockSYSCODE.ToString, lrOnOrd.Text)
 
                         UpdateRangeCurrentLevel()
                     Else

@@ -185,7 +185,7 @@ Partial Public Class frmStockRecordsBAK
             If RS.RecordCount > 0 Then
                 NewLevel = FixNullInt(RS.Fields("CURRLEVEL").Value)
                 If NewLevel > 0 Then
-                    CheckAndUpdate("sCURRENT", lvRangeLevels.SelectedItems(0).SubItems(2).Text.ToString, iStockSYSCODE.ToString, NewLevel)
+                    CheckAndUpdate("sCURRENT", lvRangeLevels.SelectedItems(0).SubItems(2).Text, iStockSYSCODE.ToString, NewLevel)
 
                     lrCur.Text = NewLevel
                     lrAvail.Text = (NewLevel - CDbl(lrAlloc.Text))
