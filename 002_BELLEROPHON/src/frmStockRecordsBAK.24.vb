@@ -207,20 +207,20 @@ Partial Public Class frmStockRecordsBAK
                     "s3ORDERS ON s3ORDERDETAIL.sORDERID = s3ORDERS.SYSID INNER JOIN " & _
                     "s3STOCKDESCRIPTION ON s3ORDERDETAIL.sITEM = s3STOCKDESCRIPTION.sSTOCKID " & _
                     "WHERE (s3ORDERS.ORDDATE > '" & Format(Now.AddYears(-1), "MM/dd/yyyy") & "') AND (s3ORDERS.ORDDATE < '" & Format(Now(), "MM/dd/yyyy") & "') AND (s3STOCKDESCRIPTION.sMADEIN = 1)")
-            Dim ttotts As Integer = 0
+            Dim iTotalParts As Integer = 0
             While myRS.EOF = False
                 Try
 
-                    ttotts = ttotts + s3GBCode.GetMyParts(myRS.Fields("sITEM").Value, myDad).Items.Count()
+                    iTotalParts = iTotalParts + s3GBCode.GetMyParts(myRS.Fields("sITEM").Value, myDad).Items.Count()
                     pbBatch.Value = pbBatch.Value + 1
                 Catch ex As Exception
                 End Try
                 myRS.MoveNext()
             End While
             myRS.Close()
-            tbTot.Text = ttotts.ToString
+            tbTot.Text = iTotalParts.ToString
             UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTPARTS'", tbTot.Text)
-            If ttotts > 0 Then
+            If iTotalParts > 0 Then
                 tbTotAv.Text = Format((CDbl(tbLabour.Text) + CDbl(tbOver.Text)) / CDbl(tbTot.Text), "#.##")
                 UpdateData("s3SYSTEMVARS", "sVALUE", "sCOLNAME='TOTAV'", tbTotAv.Text)
             End If

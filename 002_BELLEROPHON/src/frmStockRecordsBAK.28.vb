@@ -335,8 +335,8 @@ Partial Public Class frmStockRecordsBAK
         caption = n.Split("_"c)
 
         Dim strType As String = caption(1)
-        Dim strPosition As Short = Convert.ToInt16(caption(2))
-        UpdateSides(strType, strPosition, sender)
+        Dim intSide As Short = Convert.ToInt16(caption(2))
+        UpdateSides(strType, intSide, sender)
 
     End Sub
     ''' <summary>
