@@ -479,18 +479,15 @@ Partial Public Class frmSalesNew
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         ' Any source control that is not a ListView is treated as a DataGridView.
         If TypeOf cmsCopy.SourceControl Is ListView Then
-            Dim handy As ListView = CType(cmsCopy.SourceControl, ListView)
-            s3GBCode.CopyListViewToClipboard(handy)
+            s3GBCode.CopyListViewToClipboard(CType(cmsCopy.SourceControl, ListView))
         Else
-            Dim mydgv As DataGridView = CType(cmsCopy.SourceControl(), DataGridView)
-            s3GBCode.CopyDataGridViewToClipboard(mydgv)
+            s3GBCode.CopyDataGridViewToClipboard(CType(cmsCopy.SourceControl(), DataGridView))
         End If
 
     End Sub
 
     Private Sub CopyListInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyListInformationToolStripMenuItem.Click
-        Dim handycopy As ListView = CType(cmsItems.SourceControl(), ListView)
-        s3GBCode.CopyListViewToClipboard(handycopy)
+        s3GBCode.CopyListViewToClipboard(CType(cmsItems.SourceControl(), ListView))
 
     End Sub
 

@@ -335,8 +335,7 @@ Partial Public Class frmSalesNew
 
 
     Private Sub CopyListInformationToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyListInformationToolStripMenuItem1.Click
-        Dim lvw As ListView = CType(cmsPricing.SourceControl, ListView)
-        CopyListViewToClipboard(lvw)
+        CopyListViewToClipboard(CType(cmsPricing.SourceControl, ListView))
 
     End Sub
 
