@@ -415,8 +415,7 @@ Partial Public Class frmStockRecordsBAK
             myOleCon.CommandText = mySQL
             ' FixNullDbl is applied because AVG or TOP(1) can return no value when no price rows
             ' match.
-            Dim aacost As Double = s3GBCode.FixNullDbl(myOleCon.ExecuteScalar)
-            getMy = aacost
+            getMy = s3GBCode.FixNullDbl(myOleCon.ExecuteScalar)
             Exit Function
         Else
             rsSuppsRanges.Close()
