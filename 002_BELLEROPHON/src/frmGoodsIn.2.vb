@@ -1,4 +1,0 @@
-Partial Public Class frmGoodsIn
-    Inherits System.Windows.Forms.Form
-
-End Class

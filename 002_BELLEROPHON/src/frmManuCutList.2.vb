@@ -1,4 +1,0 @@
-Partial Public Class frmManuCutList
-    Inherits System.Windows.Forms.Form
-
-End Class

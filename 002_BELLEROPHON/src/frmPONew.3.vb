@@ -1,8 +1,0 @@
-Option Strict Off
-Option Explicit On 
-
-
-Partial Public Class frmPONew
-	Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frmRanges
-    Inherits System.Windows.Forms.Form
-
-End Class

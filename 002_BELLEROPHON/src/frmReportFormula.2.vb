@@ -1,4 +1,0 @@
-Partial Public Class frmReportFormula
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

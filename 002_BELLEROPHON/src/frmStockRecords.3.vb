@@ -1,4 +1,0 @@
-Partial Public Class frmStockRecords
-    Inherits System.Windows.Forms.Form
-
-End Class
