@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports DevExpress.XtraTab
 
 ' The beta screens: the program opens them only where its database server has one of three names of
-' its own (s3GBCode.6.vb), a check that stays and refuses every server here. Each test opens its
+' its own (s3GBCode.AccessAndParts.vb), a check that stays and refuses every server here. Each test opens its
 ' screen as the screen's handler does once that check has passed, and works its job on data of its own.
 Public MustInherit Class BetaScreens
     Protected ReadOnly s As Session
