@@ -83,7 +83,7 @@ Public Class frmStockDetails
             strSQL = strSQL & " WHERE s3STOCKMASTER.SYSID = " & recID
         End If
 
-        recSTOCK.Open(strSQL, myDad.myConnection, 1)
+        recSTOCK.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
 
         ' When no row is found, the controls keep the previous item's values. The list-price grid
         ' below is still reloaded for currStockID.
@@ -803,7 +803,7 @@ Public Class frmStockDetails
 
         sSQL = "SELECT * FROM s3STOCKDESCRIPTION WHERE sOURCODE='" & Replace(myCode, "'", "''") & "'"
         If stockID > 0 Then sSQL = sSQL & " AND SSTOCKID <> " & stockID
-        rec3.Open(sSQL, myDad.myConnection, 1)
+        rec3.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
         If rec3.RecordCount > 0 Then CheckCodeExists = True
         rec3.Close()
 
@@ -1125,7 +1125,7 @@ Public Class frmStockDetails
         sMYSQL = "SELECT * FROM PARTS WHERE PRODUCTID =" & MyRec.Fields("PRODUCTID").Value.ToString
 
         Try
-            MyRec2.Open(sMYSQL, MyConn2, 1)
+            MyRec2.Open(sMYSQL, MyConn2, ADODB.CursorTypeEnum.adOpenKeyset)
             Try
                 ' MoveFirst throws on an empty result, which is reported as the product not
                 ' existing.
