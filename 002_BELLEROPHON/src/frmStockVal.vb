@@ -45,7 +45,7 @@ Public Class frmStockVal
         Dim DSV As New DataSet("VALUECHART")
 
         ' 3, 4, 1 are adOpenStatic, adLockBatchOptimistic and adCmdText.
-        myRecordset.Open(sSQL, myDad.myConnection, 3, 4, 1)
+        myRecordset.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic, 1)
         ' Copies the recordset into table "VALUES". The chart binds to its "Value" and "Product
         ' Type" columns, so those names must match what the procedure returns.
         oledbc.Fill(DSV, myRecordset, "VALUES")
@@ -71,7 +71,7 @@ Public Class frmStockVal
         Dim oledbc As New System.Data.OleDb.OleDbDataAdapter
         Dim DSV As New DataSet("VALUECHART")
 
-        myRecordset.Open(sSQL, myDad.myConnection, 3, 4, 1)
+        myRecordset.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic, 1)
         oledbc.Fill(DSV, myRecordset, "VALUES")
 
         Try
@@ -141,7 +141,7 @@ Public Class frmStockVal
                 Dim rsPRO2 As New ADODB.Recordset
 
                 Try
-                    rsPRO2.Open(sSQL2, myDad.myConnection, 3, 4, 1)
+                    rsPRO2.Open(sSQL2, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic, 1)
                     ' MoveFirst raises on an empty result. The catch below then leaves this
                     ' location without a total, and nothing from it is added to the grand total.
                     rsPRO2.MoveFirst()
@@ -226,7 +226,7 @@ Public Class frmStockVal
                 Dim rsPRO2 As New ADODB.Recordset
 
                 Try
-                    rsPRO2.Open(sSQL2, myDad.myConnection, 3, 4, 1)
+                    rsPRO2.Open(sSQL2, myDad.myConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic, 1)
                     rsPRO2.MoveFirst()
                     While rsPRO2.EOF <> True
                         tvBoughtIN.Nodes("nSTOCK").Nodes(rsPRO.Fields("BASE").Value.ToString).Nodes.Add(rsPRO2.Fields("PRODUCT TYPE").Value.ToString, rsPRO2.Fields("PRODUCT TYPE").Value.ToString & " : " & VB.Format(rsPRO2.Fields("VALUE").Value, "£0.00"))
