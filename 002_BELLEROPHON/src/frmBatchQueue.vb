@@ -67,7 +67,7 @@ Public Class frmBatchQueue
         ' Doubling apostrophes keeps the group id inside the quoted literal.
         sqlstr += " WHERE sGROUPID = '" & Replace(GlobGroupNumber, "'", "''") & "' "
         sqlstr += " ORDER BY sMNAME asc"
-        rs.Open(sqlstr, myDad.myConnection, 1, -1)
+        rs.Open(sqlstr, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         myDataAdapter = New System.Data.OleDb.OleDbDataAdapter(sqlstr, myDad.myOleConnection)
         myDataTable = New DataTable("saw lists")
@@ -113,7 +113,7 @@ Public Class frmBatchQueue
         rs = New ADODB.Recordset
         sqlstr = "SELECT sSYSMACHINEGROUPS, sGROUPNAME as 'Machine Group', sDEFAULTGROUP"
         sqlstr += "  FROM agMACHINEGROUPS   ORDER BY sGROUPNAME DESC "
-        rs.Open(sqlstr, myDad.myConnection, 1, -1)
+        rs.Open(sqlstr, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         myDataAdapter = New System.Data.OleDb.OleDbDataAdapter(sqlstr, myDad.myOleConnection)
         myDataTable = New DataTable("Groups")
