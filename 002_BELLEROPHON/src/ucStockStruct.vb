@@ -215,7 +215,7 @@ Public Class ucStockStruct
             'have the dimensions been set first
         End If
         'check to see if routing dimensions are within the dimensions of the stock
-        res.Open(mySQL, myDAD.myConnection, 1, -1)
+        res.Open(mySQL, myDAD.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         If res.EOF = False Then
             res.MoveFirst()
             'grid rows 
