@@ -228,7 +228,7 @@ Public Class frmFOCOLL
     End Sub
 
     Private Sub txtFindOrder_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then btFind.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then btFind.PerformClick()
     End Sub
 
 
@@ -616,7 +616,7 @@ Public Class frmFOCOLL
     Private Sub txtFindOrder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFindOrder.KeyDown
     End Sub
     Private Sub txtFindOrder_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFindOrder.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
 
             Dim myfound As New System.Data.OleDb.OleDbCommand
             Dim mymsg As String
