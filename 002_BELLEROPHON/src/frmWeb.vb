@@ -10,8 +10,8 @@ Public Class frmWeb
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        ' Chr(13) is Enter. Whatever was typed is passed to Navigate unchanged.
-        If e.KeyChar = Chr(13) Then
+        ' ControlChars.Cr is Enter. Whatever was typed is passed to Navigate unchanged.
+        If e.KeyChar = ControlChars.Cr Then
             WebBrowser1.Navigate(TextBox1.Text)
         End If
     End Sub
