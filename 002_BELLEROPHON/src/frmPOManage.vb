@@ -48,7 +48,7 @@ Public Class frmPOManage
     Private Sub ItterateControls(ByVal ParentCont As System.Windows.Forms.Control)
         Dim Cont As System.Windows.Forms.Control
         For Each Cont In ParentCont.Controls
-            If Cont.Controls.Count > 0 Then Call ItterateControls(CType(Cont, Control))
+            If Cont.Controls.Count > 0 Then Call ItterateControls(Cont)
             Try
                 AddHandler Cont.MouseHover, AddressOf DoHelp
             Catch ex As Exception
