@@ -278,7 +278,7 @@ Public Class myITMenu
     End Sub
 
     Private Sub myITMenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Skin(CType(Me, Object))
+        Skin(Me)
     End Sub
 
     ''' <summary>
