@@ -392,13 +392,13 @@ Public Class frmShowReports
 
                 crParam1.Name = "@START"
                 ' Only the date part is sent, as MM/dd/yyyy text.
-                myParamString = Format(CDate(dtpFrom.DateTime), "MM/dd/yyyy")
+                myParamString = Format(dtpFrom.DateTime, "MM/dd/yyyy")
                 dParam1.Value = myParamString
                 crParam1.CurrentValues.Add(dParam1)
                 ParamFields.Add(crParam1)
 
                 crParam2.Name = "@END"
-                myParamString = Format(CDate(dtpTo.DateTime), "MM/dd/yyyy")
+                myParamString = Format(dtpTo.DateTime, "MM/dd/yyyy")
                 dParam2.Value = myParamString
                 crParam2.CurrentValues.Add(dParam2)
                 ParamFields.Add(crParam2)
