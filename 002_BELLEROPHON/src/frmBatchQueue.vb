@@ -87,7 +87,7 @@ Public Class frmBatchQueue
                 newchild.myDad = myDad
                 ' A null sSYSMACHINES makes Convert.ToInt64 throw.
                 newchild.Saw = Convert.ToInt64(rs("sSYSMACHINES").Value)
-                newchild.machineName = CType(rs("sMNAME").Value, Object).ToString
+                newchild.machineName = rs("sMNAME").Value.ToString
                 pMain.Controls.Add(newchild)
                 ' load panel and relationship specific fields
                 newchild.formstart()
