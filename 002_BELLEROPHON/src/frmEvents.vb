@@ -24,9 +24,7 @@ Public Class frmEvents
 
         command.CommandType = CommandType.Text
         command.CommandText = commandString
-        Dim iReturn As Integer
-        iReturn = CInt(command.ExecuteScalar)
-        Return iReturn
+        Return CInt(command.ExecuteScalar)
     End Function
     Public Sub createEvent(ByVal name As String, ByVal eventID As Integer)
         'create event in agEVENT table
