@@ -873,11 +873,9 @@ Public Class frmCustServManagement
     ''' pass a complete SQL condition.
     ''' </summary>
     Public Function GetDataField(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As String
-        Dim myText As String = ""
         myExec.CommandText = "SELECT " & myField & " FROM " & myTable & " WHERE " & myWhere
         myExec.Connection = myDad.myOleConnection
-        myText = myExec.ExecuteScalar
-        Return myText
+        Return myExec.ExecuteScalar
     End Function
 
     ''' <summary>
