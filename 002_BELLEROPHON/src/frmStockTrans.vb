@@ -932,15 +932,13 @@ Public Class frmStockTrans
     ''' Callers treat 0 as no default supplier. A rangeID of 0 leaves the range unrestricted.
     ''' </summary>
     Public Function getDefaultSupplier(ByVal stockID As Integer, Optional ByVal rangeID As Integer = 0) As Integer
-        Dim supplierID As Integer = 0
         Dim cmd As New OleDb.OleDbCommand
         cmd.Connection = myDad.myOleConnection
         cmd.CommandText = "SELECT SSUPPID FROM S3STOCKSUPPS WHERE SSTOCKID = " & stockID & " AND SDEFAULT = 'TRUE'"
         If rangeID > 0 Then
             cmd.CommandText &= " AND SRANGEID = " & rangeID
         End If
-        supplierID = s3GBCode.FixNullInt(cmd.ExecuteScalar)
-        Return supplierID
+        Return s3GBCode.FixNullInt(cmd.ExecuteScalar)
     End Function
     Private Sub chSuppCodes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chSuppCodes.CheckedChanged
         'add Supplier Prod Code column. Uses the default supplier from s3STOCKSUPPS.
