@@ -42,7 +42,7 @@ Public Class frmStockDetails
         bUpdate = False
         Dim myOleDbAdapter As OleDbDataAdapter
         Dim dtJServe As DataTable
-        Dim dym As DataTable
+        Dim transTable As DataTable
 
         bListPriceProdsChg = False
         bListPriceOptsChg = False
@@ -116,10 +116,10 @@ Public Class frmStockDetails
             rgListRound.SelectedIndex = CInt(recSTOCK.Fields("LPRNDOPT").Value)
 
 
-            dym = New DataTable
+            transTable = New DataTable
 
-            dym = frmStock.getTransGrid(frmStock.recordID, True).Tables("Transactions")
-            grdStockTrans.DataSource = dym
+            transTable = frmStock.getTransGrid(frmStock.recordID, True).Tables("Transactions")
+            grdStockTrans.DataSource = transTable
             If grdViewStockTrans.Columns.Count > 0 Then
                 grdViewStockTrans.Columns("sysSTOCKTRANSACTION").Visible = False
                 ' Only the first nine columns stay visible, less the hidden sysSTOCKTRANSACTION
@@ -836,8 +836,8 @@ Public Class frmStockDetails
         dtExp.EditValue = ""
         dtExp.Enabled = False
 
-        Dim dym As New DataTable
-        grdStockTrans.DataSource = dym
+        Dim transTable As New DataTable
+        grdStockTrans.DataSource = transTable
 
         bUpdate = True
     End Sub
