@@ -198,7 +198,7 @@ Public Class frmDispViewRoutes
         Dim hatchB As New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Percent50, color1, System.Drawing.Color.Transparent)
         Dim myPin As System.Drawing.Pen = New System.Drawing.Pen(color1, 2)
         Dim lPen As Pen = New Pen(hatchB, 2)
-        Dim bob As Bitmap
+        Dim mapBitmap As Bitmap
         ' Radius is in miles and 1609.344 turns it into metres before scaling. A radius of 10
         ' gives 16093.44 m and 0.00237 * 16093.44, about 38.14 pixels, as the width and height of
         ' the circle.
@@ -209,8 +209,8 @@ Public Class frmDispViewRoutes
         myP = New System.Drawing.Point(CInt(basexP + xPixOff - (adjDiam / 2)), CInt((baseyP - ypixoff - (adjDiam / 2))))
         ' Drawing goes onto a copy of the current image, so pbDetailMap and pbPlainMap keep the
         ' unmarked maps that the clear and switch actions restore.
-        bob = New Drawing.Bitmap(pbMap.Image)
-        gr = Drawing.Graphics.FromImage(bob)
+        mapBitmap = New Drawing.Bitmap(pbMap.Image)
+        gr = Drawing.Graphics.FromImage(mapBitmap)
         If x1 > 0 Then
             gr.DrawLine(myPin, x1, y1, x2, y2)
         End If
@@ -223,9 +223,9 @@ Public Class frmDispViewRoutes
         x1 = x2
         y1 = y2
         Dim oldImage As System.Drawing.Image = pbMap.Image
-        pbMap.Image = bob
+        pbMap.Image = mapBitmap
         ' bmp2 must follow pbMap.Image, because the Paint handler draws bmp2 over the picture box.
-        bmp2 = bob
+        bmp2 = mapBitmap
         pbMap.Refresh()
         If oldImage IsNot pbDetailMap.Image AndAlso oldImage IsNot pbPlainMap.Image AndAlso oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
@@ -235,43 +235,43 @@ Public Class frmDispViewRoutes
         x2 = (basexP + xPixOff)
         y1 = baseyP
         y2 = (baseyP - ypixoff)
-        Dim bob As Bitmap
-        Dim ImA As System.Drawing.Image = ImageList1.Images(7)
+        Dim mapBitmap As Bitmap
+        Dim siteIcon As System.Drawing.Image = ImageList1.Images(7)
         If InStr(sNAME.ToUpper, "CARDIFF".ToUpper) > 0 Then
-            ImA = ImageList1.Images(2)
+            siteIcon = ImageList1.Images(2)
         End If
         If InStr(sNAME.ToUpper, "NEWPORT".ToUpper) > 0 Then
-            ImA = ImageList1.Images(6)
+            siteIcon = ImageList1.Images(6)
         End If
         If InStr(sNAME.ToUpper, "SWANSEA".ToUpper) > 0 Then
-            ImA = ImageList1.Images(1)
+            siteIcon = ImageList1.Images(1)
         End If
         If InStr(sNAME.ToUpper, "COMMERCIAL".ToUpper) > 0 Then
-            ImA = ImageList1.Images(0)
+            siteIcon = ImageList1.Images(0)
         End If
         If InStr(sNAME.ToUpper, "COUNTY".ToUpper) > 0 Then
-            ImA = ImageList1.Images(4)
+            siteIcon = ImageList1.Images(4)
         End If
         If InStr(sNAME.ToUpper, "WARTON".ToUpper) > 0 Then
-            ImA = ImageList1.Images(3)
+            siteIcon = ImageList1.Images(3)
         End If
         If InStr(sNAME.ToUpper, "HAMMONDS".ToUpper) > 0 Then
-            ImA = ImageList1.Images(5)
+            siteIcon = ImageList1.Images(5)
         End If
         If InStr(sNAME.ToUpper, "HEAD OFFICE".ToUpper) > 0 Then
-            ImA = ImageList1.Images(7)
+            siteIcon = ImageList1.Images(7)
         End If
         If InStr(sNAME.ToUpper, "BRIRINIA".ToUpper) > 0 Then
-            ImA = ImageList1.Images(3)
+            siteIcon = ImageList1.Images(3)
         End If
         ' Each later match overrides earlier ones, so this second COUNTY test decides the icon and
         ' a name holding COUNTY gets image 0, not image 4.
         If InStr(sNAME.ToUpper, "COUNTY".ToUpper) > 0 Then
-            ImA = ImageList1.Images(0)
+            siteIcon = ImageList1.Images(0)
         End If
-        bob = New Bitmap(pbMap.Image)
-        gr = Drawing.Graphics.FromImage(bob)
-        gr.DrawImage(ImA, x2 - 8, y2 - 8)
+        mapBitmap = New Bitmap(pbMap.Image)
+        gr = Drawing.Graphics.FromImage(mapBitmap)
+        gr.DrawImage(siteIcon, x2 - 8, y2 - 8)
         gr.Dispose()
         ' Scrolls to the point only when both grid values are non-zero, since 0,0 is what a failed
         ' lookup leaves.
@@ -294,8 +294,8 @@ Public Class frmDispViewRoutes
             End Try
         End If
         Dim oldImage As System.Drawing.Image = pbMap.Image
-        pbMap.Image = bob
-        bmp2 = bob
+        pbMap.Image = mapBitmap
+        bmp2 = mapBitmap
         If oldImage IsNot pbDetailMap.Image AndAlso oldImage IsNot pbPlainMap.Image AndAlso oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Function GetNorthEast(ByVal sPostCode As String) As NorthEast
