@@ -389,26 +389,26 @@ Public Class frmDispViewOrdersOnRoutes
         x2 = basexP + xPixOff
         y1 = baseyP
         y2 = baseyP - ypixoff
-        Dim Bm As Image
-        Bm = ImageList1.Images(7)
+        Dim siteIcon As Image
+        siteIcon = ImageList1.Images(7)
 
         ' Later tests overwrite earlier ones, so a name holding two keywords gets the icon of the
         ' later test. A name that matches none gets image 7.
-        If InStr(sNAME.ToUpper, "CARDIFF".ToUpper) > 0 Then Bm = ImageList1.Images(2)
-        If InStr(sNAME.ToUpper, "NEWPORT".ToUpper) > 0 Then Bm = ImageList1.Images(6)
-        If InStr(sNAME.ToUpper, "SWANSEA".ToUpper) > 0 Then Bm = ImageList1.Images(1)
-        If InStr(sNAME.ToUpper, "COMMERCIAL".ToUpper) > 0 Then Bm = ImageList1.Images(0)
-        If InStr(sNAME.ToUpper, "COUNTY".ToUpper) > 0 Then Bm = ImageList1.Images(0)
-        If InStr(sNAME.ToUpper, "WARTON".ToUpper) > 0 Then Bm = ImageList1.Images(3)
-        If InStr(sNAME.ToUpper, "BELNEVIK".ToUpper) > 0 Then Bm = ImageList1.Images(5)
-        If InStr(sNAME.ToUpper, "HEAD OFFICE".ToUpper) > 0 Then Bm = ImageList1.Images(7)
-        If InStr(sNAME.ToUpper, "BRIRINIA".ToUpper) > 0 Then Bm = ImageList1.Images(3)
+        If InStr(sNAME.ToUpper, "CARDIFF".ToUpper) > 0 Then siteIcon = ImageList1.Images(2)
+        If InStr(sNAME.ToUpper, "NEWPORT".ToUpper) > 0 Then siteIcon = ImageList1.Images(6)
+        If InStr(sNAME.ToUpper, "SWANSEA".ToUpper) > 0 Then siteIcon = ImageList1.Images(1)
+        If InStr(sNAME.ToUpper, "COMMERCIAL".ToUpper) > 0 Then siteIcon = ImageList1.Images(0)
+        If InStr(sNAME.ToUpper, "COUNTY".ToUpper) > 0 Then siteIcon = ImageList1.Images(0)
+        If InStr(sNAME.ToUpper, "WARTON".ToUpper) > 0 Then siteIcon = ImageList1.Images(3)
+        If InStr(sNAME.ToUpper, "BELNEVIK".ToUpper) > 0 Then siteIcon = ImageList1.Images(5)
+        If InStr(sNAME.ToUpper, "HEAD OFFICE".ToUpper) > 0 Then siteIcon = ImageList1.Images(7)
+        If InStr(sNAME.ToUpper, "BRIRINIA".ToUpper) > 0 Then siteIcon = ImageList1.Images(3)
 
         Dim bmp As New Bitmap(pbMap.Image)
         gr = Graphics.FromImage(bmp)
         ' ImageList1 keeps the default 16×16 image size, so taking off 8 centres the icon on the
         ' point.
-        gr.DrawImage(Bm, x2 - 8, y2 - 8)
+        gr.DrawImage(siteIcon, x2 - 8, y2 - 8)
         gr.Dispose()
         aPen.Dispose()
         ' The hidden TextBox2 and TextBox3 hold the last east and north values. A zero in either
