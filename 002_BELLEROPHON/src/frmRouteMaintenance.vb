@@ -42,20 +42,20 @@ Public Class frmRouteMaintenance
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         If txtroutename.Text <> "" Then
-            Dim commu As New OleDbCommand
+            Dim cmd As New OleDbCommand
             Dim sQy As String = ""
             sQy = sQy & "INSERT INTO agROUTETYPETYPES (SYSROUTETYPETYPES,ROUTENAME, Xdimension, Ydimension, Zdimension, Groupid, sCOL, bSTRUCTURE) "
             ' Booleans are written as the text 'True' or 'False'. The colour is stored as a signed
             ' ARGB integer, e.g. opaque red is -65536 and Color.Empty is 0. The group written is
             ' GlobGroupNumber, the id, not the shown name.
             sQy = sQy & " VALUES (" & s3GBCode.GetNewSeed(mydad).ToString & ",?,'" & ChkX.Checked.ToString & "','" & ChkY.Checked.ToString & "','" & ChkZ.Checked.ToString & "','" & GlobGroupNumber.ToString & "', " & ColorEdit1.Color.ToArgb.ToString & ", '" & chShowWork.Checked & "')"
-            commu.Connection = mydad.myOleConnection
-            commu.CommandText = sQy
+            cmd.Connection = mydad.myOleConnection
+            cmd.CommandText = sQy
             ' OleDb binds ? markers by position, so parameters must be added in the order the ?
             ' appear. The "@" names are not used for matching.
-            commu.Parameters.AddWithValue("@ROUTENAME", txtroutename.Text)
+            cmd.Parameters.AddWithValue("@ROUTENAME", txtroutename.Text)
             Try
-                commu.ExecuteScalar()
+                cmd.ExecuteScalar()
             Catch exy As Exception
                 MsgBox(exy.ToString)
             End Try
@@ -75,17 +75,17 @@ Public Class frmRouteMaintenance
             If s3GBCode.cMsgBox("OK", "Cancel", "Please confirm that you wish update the route " & r.Item("Name") & "?", "Confirm Update", False, False) = 1 Then
 
 
-                Dim commu As New OleDbCommand
+                Dim cmd As New OleDbCommand
                 Dim sQy As String = ""
                 sQy = sQy & "UPDATE agROUTETYPETYPES SET Routename=?, "
                 sQy = sQy & "Xdimension='" & ChkX.Checked.ToString & "' , Ydimension='" & ChkY.Checked.ToString & "' , Zdimension='" & ChkZ.Checked.ToString & "',GROUPID='" & GlobGroupNumber.ToString & "', sCOL = " & ColorEdit1.Color.ToArgb.ToString & ", bSTRUCTURE = '" & chShowWork.Checked & "'"
                 sQy = sQy & "WHERE SYSROUTETYPETYPES=" & GvRouteTypes.GetFocusedRowCellValue("SYSROUTETYPETYPES").ToString
-                commu.Connection = mydad.myOleConnection
-                commu.CommandText = sQy
-                commu.Parameters.AddWithValue("@Routename", txtroutename.Text)
+                cmd.Connection = mydad.myOleConnection
+                cmd.CommandText = sQy
+                cmd.Parameters.AddWithValue("@Routename", txtroutename.Text)
 
                 Try
-                    commu.ExecuteScalar()
+                    cmd.ExecuteScalar()
                 Catch exy As Exception
                     MsgBox(exy.ToString)
                 End Try
@@ -104,14 +104,14 @@ Public Class frmRouteMaintenance
         ElseIf s3GBCode.cMsgBox("OK", "Cancel", "Delete type: " + GvRouteTypes.GetFocusedRowCellValue("Name"), "Remove Type", False, False) <> -1 Then
 
             'remove type
-            Dim az As New OleDbCommand
+            Dim cmd As New OleDbCommand
             Dim strQuery As String = "DELETE FROM agROUTETYPETYPES WHERE SYSROUTETYPETYPES=" & GvRouteTypes.GetFocusedRowCellValue("SYSROUTETYPETYPES").ToString
 
-            az.Connection = mydad.myOleConnection
-            az.CommandText = strQuery
+            cmd.Connection = mydad.myOleConnection
+            cmd.CommandText = strQuery
             Dim seed As Integer
             Try
-                seed = az.ExecuteScalar
+                seed = cmd.ExecuteScalar
             Catch ee As Exception
                 MsgBox(ee.ToString)
             End Try
@@ -296,28 +296,28 @@ Public Class frmRouteMaintenance
     Private Sub btnAddSub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddSub.Click
         Cursor.Current = Cursors.WaitCursor
         Dim sqlA As String = ""
-        Dim Commu As New OleDbCommand
-        Commu.Connection = mydad.myOleConnection
+        Dim cmd As New OleDbCommand
+        cmd.Connection = mydad.myOleConnection
 
         If txtSubCode.Text <> "" And txtSubDesc.Text <> "" Then
 
             ' Codes and descriptions must be unique across all route types, not just the current
             ' one. A match on either one blocks the add.
-            Commu.CommandText = "SELECT COUNT(sCode) FROM agSTOCKWORKSUBSTYPE WHERE SCODE = ? OR SDESCRIPTION = ?"
-            Commu.Parameters.AddWithValue("@SCODE", txtSubCode.Text)
-            Commu.Parameters.AddWithValue("@SDESCRIPTION", txtSubDesc.Text)
-            If s3GBCode.FixNullInt(Commu.ExecuteScalar) = 0 Then
+            cmd.CommandText = "SELECT COUNT(sCode) FROM agSTOCKWORKSUBSTYPE WHERE SCODE = ? OR SDESCRIPTION = ?"
+            cmd.Parameters.AddWithValue("@SCODE", txtSubCode.Text)
+            cmd.Parameters.AddWithValue("@SDESCRIPTION", txtSubDesc.Text)
+            If s3GBCode.FixNullInt(cmd.ExecuteScalar) = 0 Then
                 ' The next commands contain no ? markers, so the earlier parameters are removed
                 ' before reuse.
-                Commu.Parameters.Clear()
+                cmd.Parameters.Clear()
                 ' If the route has no default sub type yet, the new one is stored as default
                 ' whatever chSubDefault says. The first sub type of a route therefore always
                 ' becomes the default.
-                Commu.CommandText = "SELECT COUNT(SCODE) FROM agSTOCKWORKSUBSTYPE WHERE sysROUTETYPETYPES = " & routeID & " AND SDEFAULT = 'TRUE'"
+                cmd.CommandText = "SELECT COUNT(SCODE) FROM agSTOCKWORKSUBSTYPE WHERE sysROUTETYPETYPES = " & routeID & " AND SDEFAULT = 'TRUE'"
                 'script to insert
                 sqlA = "INSERT INTO agSTOCKWORKSUBSTYPE(sysSTOCKWORKSUBSTYPE, sysROUTETYPETYPES, sDescription, sCode, sDefault) VALUES (" & s3GBCode.GetNewSeed(mydad) & ", " & routeID & ", '" & s3GBCode.CheckString(txtSubDesc.Text) & "', '" & s3GBCode.CheckString(txtSubCode.Text) & "'"
                 'set new as default if none selected
-                If s3GBCode.FixNullInt(Commu.ExecuteScalar) = 0 Then
+                If s3GBCode.FixNullInt(cmd.ExecuteScalar) = 0 Then
                     sqlA = sqlA & ", 'True')"
                 Else
                     sqlA = sqlA & ", '" & chSubDefault.Checked & "')"
@@ -326,12 +326,12 @@ Public Class frmRouteMaintenance
                     ' The current default is looked up before the INSERT runs, so the row cleared
                     ' is the old default, never the new one. Both statements go in one command
                     ' separated by ';'.
-                    Commu.CommandText = "SELECT sysSTOCKWORKSUBSTYPE FROM agSTOCKWORKSUBSTYPE WHERE SDEFAULT = 'TRUE' AND sysROUTETYPETYPES = " & routeID
-                    sqlA = sqlA & ";UPDATE agSTOCKWORKSUBSTYPE SET SDEFAULT = 'False' WHERE sysSTOCKWORKSUBSTYPE = " & s3GBCode.FixNullInt(Commu.ExecuteScalar)
+                    cmd.CommandText = "SELECT sysSTOCKWORKSUBSTYPE FROM agSTOCKWORKSUBSTYPE WHERE SDEFAULT = 'TRUE' AND sysROUTETYPETYPES = " & routeID
+                    sqlA = sqlA & ";UPDATE agSTOCKWORKSUBSTYPE SET SDEFAULT = 'False' WHERE sysSTOCKWORKSUBSTYPE = " & s3GBCode.FixNullInt(cmd.ExecuteScalar)
                 End If
-                Commu.CommandText = sqlA
+                cmd.CommandText = sqlA
                 Try
-                    Commu.ExecuteScalar()
+                    cmd.ExecuteScalar()
                     getSubTypes(routeID)
                     clearDetails()
                 Catch ex As Exception
@@ -372,25 +372,25 @@ Public Class frmRouteMaintenance
 
     Private Sub btnDelSub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelSub.Click
         Cursor.Current = Cursors.WaitCursor
-        Dim Commu As New OleDbCommand
-        Commu.Connection = mydad.myOleConnection
+        Dim cmd As New OleDbCommand
+        cmd.Connection = mydad.myOleConnection
 
         If gViewSubTypes.FocusedRowHandle > -1 Then
             Dim c As DataRow = gViewSubTypes.GetDataRow(gViewSubTypes.FocusedRowHandle)
             If s3GBCode.cMsgBox("OK", "Cancel", "Please confirm that you wish to remove the sub type " & c.Item("Code") & "?", "Confirm Removal", False, False) = 1 Then
                 ' A sub type referenced by any AGSTOCKSTRUCTURE row cannot be removed. This is
                 ' checked before the default rule.
-                Commu.CommandText = "SELECT COUNT(SSTOCKID) FROM AGSTOCKSTRUCTURE WHERE SUBTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
-                If s3GBCode.FixNullInt(Commu.ExecuteScalar) = 0 Then
+                cmd.CommandText = "SELECT COUNT(SSTOCKID) FROM AGSTOCKSTRUCTURE WHERE SUBTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
+                If s3GBCode.FixNullInt(cmd.ExecuteScalar) = 0 Then
                     ' The default sub type cannot be deleted. The default has to be moved to
                     ' another sub type first with Update.
                     If s3GBCode.FixNullBool(c.Item("Default")) = True Then
                         s3GBCode.cMsgBoxOK("OK", "The sub type you're trying to remove is a default sub type, please change the default sub type before removing this sub type.", "Error", True, True)
                         Exit Sub
                     Else
-                        Commu.CommandText = "DELETE FROM agSTOCKWORKSUBSTYPE WHERE sysSTOCKWORKSUBSTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
+                        cmd.CommandText = "DELETE FROM agSTOCKWORKSUBSTYPE WHERE sysSTOCKWORKSUBSTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
                         Try
-                            Commu.ExecuteScalar()
+                            cmd.ExecuteScalar()
                             clearDetails()
                             getSubTypes(routeID)
                         Catch ex As Exception
@@ -410,8 +410,8 @@ Public Class frmRouteMaintenance
         Cursor.Current = Cursors.WaitCursor
         Dim strsql As String = ""
         Dim bDontDo As Boolean = False
-        Dim Commu As New OleDbCommand
-        Commu.Connection = mydad.myOleConnection
+        Dim cmd As New OleDbCommand
+        cmd.Connection = mydad.myOleConnection
         If txtSubCode.Text <> "" And txtSubDesc.Text <> "" Then
 
             If gViewSubTypes.FocusedRowHandle > -1 Then
@@ -419,15 +419,15 @@ Public Class frmRouteMaintenance
                 If s3GBCode.cMsgBox("OK", "Cancel", "Please confirm that you wish update the route " & c.Item("Code") & "?", "Confirm Update", False, False) = 1 Then
                     ' The row being edited is excluded, so keeping its own code or description is
                     ' allowed.
-                    Commu.CommandText = "SELECT COUNT(sCode) FROM agSTOCKWORKSUBSTYPE WHERE (SCODE = ? OR SDESCRIPTION = ?) AND sysSTOCKWORKSUBSTYPE <> " & c.Item("sysSTOCKWORKSUBSTYPE")
-                    Commu.Parameters.AddWithValue("@SCODE", txtSubCode.Text)
-                    Commu.Parameters.AddWithValue("@SDESCRIPTION", txtSubDesc.Text)
-                    If s3GBCode.FixNullInt(Commu.ExecuteScalar) = 0 Then
-                        Commu.Parameters.Clear()
-                        Commu.CommandText = "SELECT SDEFAULT FROM agSTOCKWORKSUBSTYPE WHERE sysSTOCKWORKSUBSTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
+                    cmd.CommandText = "SELECT COUNT(sCode) FROM agSTOCKWORKSUBSTYPE WHERE (SCODE = ? OR SDESCRIPTION = ?) AND sysSTOCKWORKSUBSTYPE <> " & c.Item("sysSTOCKWORKSUBSTYPE")
+                    cmd.Parameters.AddWithValue("@SCODE", txtSubCode.Text)
+                    cmd.Parameters.AddWithValue("@SDESCRIPTION", txtSubDesc.Text)
+                    If s3GBCode.FixNullInt(cmd.ExecuteScalar) = 0 Then
+                        cmd.Parameters.Clear()
+                        cmd.CommandText = "SELECT SDEFAULT FROM agSTOCKWORKSUBSTYPE WHERE sysSTOCKWORKSUBSTYPE = " & c.Item("sysSTOCKWORKSUBSTYPE")
                         ' Un-ticking the current default is refused only for the flag. The code
                         ' and description are still saved and sDefault is left out of the UPDATE.
-                        If s3GBCode.FixNullBool(Commu.ExecuteScalar) = True And chSubDefault.Checked = False Then
+                        If s3GBCode.FixNullBool(cmd.ExecuteScalar) = True And chSubDefault.Checked = False Then
                             s3GBCode.cMsgBoxOK("OK", "You have unselected this sub type as a default, you must have a default sub type.", "Error", True, True)
                             bDontDo = True
                         End If
@@ -441,13 +441,13 @@ Public Class frmRouteMaintenance
                         If chSubDefault.Checked = True Then
                             ' The edited row is excluded so only another default is cleared. That
                             ' leaves exactly one default when this row is ticked.
-                            Commu.CommandText = "SELECT sysSTOCKWORKSUBSTYPE FROM agSTOCKWORKSUBSTYPE WHERE SDEFAULT = 'TRUE' AND sysROUTETYPETYPES = " & routeID & " AND sysSTOCKWORKSUBSTYPE <> " & c.Item("sysSTOCKWORKSUBSTYPE")
-                            strsql = strsql & ";UPDATE agSTOCKWORKSUBSTYPE SET SDEFAULT = 'False' WHERE sysSTOCKWORKSUBSTYPE = " & s3GBCode.FixNullInt(Commu.ExecuteScalar)
+                            cmd.CommandText = "SELECT sysSTOCKWORKSUBSTYPE FROM agSTOCKWORKSUBSTYPE WHERE SDEFAULT = 'TRUE' AND sysROUTETYPETYPES = " & routeID & " AND sysSTOCKWORKSUBSTYPE <> " & c.Item("sysSTOCKWORKSUBSTYPE")
+                            strsql = strsql & ";UPDATE agSTOCKWORKSUBSTYPE SET SDEFAULT = 'False' WHERE sysSTOCKWORKSUBSTYPE = " & s3GBCode.FixNullInt(cmd.ExecuteScalar)
                         End If
 
-                        Commu.CommandText = strsql
+                        cmd.CommandText = strsql
                         Try
-                            Commu.ExecuteScalar()
+                            cmd.ExecuteScalar()
                             getSubTypes(routeID)
                         Catch ex As Exception
                             MsgBox(ex.ToString)
