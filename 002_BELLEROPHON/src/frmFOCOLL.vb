@@ -579,7 +579,7 @@ Public Class frmFOCOLL
         g.DrawString("CONTAINS:-", myFontS, Brushes.Black, 2, 12)
 
         Dim i As Int16
-        Dim mys As String
+        Dim lineText As String
         i = 0
 
         For Each mlvw As ListViewItem In lvBoxDet.Items
@@ -587,16 +587,16 @@ Public Class frmFOCOLL
 
             ' Each row reads "qty X code desc colour range", and the description is cut to 21
             ' characters. Example: "2 X ABC123 Door panel Oak Classic".
-            mys = mlvw.SubItems(4).Text + " X " + mlvw.SubItems(0).Text + " " + Mid(mlvw.SubItems(1).Text, 1, 21) + " " + mlvw.SubItems(2).Text + " " + mlvw.SubItems(3).Text
+            lineText = mlvw.SubItems(4).Text + " X " + mlvw.SubItems(0).Text + " " + Mid(mlvw.SubItems(1).Text, 1, 21) + " " + mlvw.SubItems(2).Text + " " + mlvw.SubItems(3).Text
             ' Rows wrap at 64 characters and lines are 2 mm apart, starting at 16 mm. A
             ' 70-character row prints characters 1–64 at 16 mm and 65–70 at 18 mm, and the next
             ' item starts at 20 mm.
-            If mys.Length > 64 Then
-                g.DrawString(Mid(mys, 1, 64), myFontC, Brushes.Black, 2, 16 + i)
+            If lineText.Length > 64 Then
+                g.DrawString(Mid(lineText, 1, 64), myFontC, Brushes.Black, 2, 16 + i)
                 i += 2
-                g.DrawString(Mid(mys, 65, mys.Length - 64), myFontC, Brushes.Black, 2, 16 + i)
+                g.DrawString(Mid(lineText, 65, lineText.Length - 64), myFontC, Brushes.Black, 2, 16 + i)
             Else
-                g.DrawString(mys, myFontC, Brushes.Black, 2, 16 + i)
+                g.DrawString(lineText, myFontC, Brushes.Black, 2, 16 + i)
             End If
 
             i += 2
