@@ -625,14 +625,14 @@ Public Class frmCampaignHistory
     ''' Name is read late-bound.
     ''' </summary>
     Private Sub DoHelp(ByVal sender As Object, ByVal e As EventArgs)
-        Dim ht As String
+        Dim strCtlText As String
         Try
-            ht = sender.text
+            strCtlText = sender.text
         Catch ex As Exception
-            ht = "Help"
+            strCtlText = "Help"
         End Try
-        If ht = "" Then ht = "Help"
-        ShowHelp(Me.Name, sender.Name, myDad, ht, Nothing)
+        If strCtlText = "" Then strCtlText = "Help"
+        ShowHelp(Me.Name, sender.Name, myDad, strCtlText, Nothing)
     End Sub
     'Add a handler for the mouse hover to all controls on this form
     Private Sub ItterateControls(ByVal ParentCont As Control)
