@@ -8,16 +8,16 @@ Public Class frmShowReports
     ''' Text member or its text is empty.
     ''' </summary>
     Private Sub DoHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim q As String
+        Dim strCtlText As String
         Try
-            q = CStr(sender.text)
+            strCtlText = CStr(sender.text)
         Catch ex As Exception
-            q = "Help"
+            strCtlText = "Help"
         End Try
 
-        If q = "" Then q = "Help"
+        If strCtlText = "" Then strCtlText = "Help"
 
-        ShowHelp(Me.Name, sender.Name, myDad, q, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, strCtlText, Nothing)
     End Sub
     ''' <summary>
     ''' Walks the control tree depth-first, so controls nested in panels and tab pages also get the
