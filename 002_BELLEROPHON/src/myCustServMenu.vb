@@ -237,12 +237,12 @@ Public Class myCustServMenu
 
     End Sub
     Private Sub AddItem(ByVal myPos As Short)
-        Dim biziItem As New ListViewItem(arrSUMMARY(myPos).DESC)
+        Dim summaryItem As New ListViewItem(arrSUMMARY(myPos).DESC)
         ' Add the values of other columns.
-        biziItem.SubItems.Add(arrSUMMARY(myPos).VALUE)
+        summaryItem.SubItems.Add(arrSUMMARY(myPos).VALUE)
 
         ' Add the item to the ListView.
-        lviewSummary.Items.AddRange(New System.Windows.Forms.ListViewItem() {biziItem})
+        lviewSummary.Items.AddRange(New System.Windows.Forms.ListViewItem() {summaryItem})
     End Sub
 #End Region
 
