@@ -470,7 +470,7 @@ Public Class frmStockDetails
             Dim strUpDate As String = ""
             Dim strChildUpDate As String = ""
             Dim myBool As Boolean
-            Dim secConstInt As Integer = 0
+            Dim collFreqID As Integer = 0
             Dim i As Integer = 0
 
             cmCommand.Connection = myDad.myOleConnection
@@ -512,7 +512,7 @@ Public Class frmStockDetails
             End If
 
             ' The frequency id is looked up from the combo text even when the combo is hidden.
-            secConstInt = s3GBCode.GetID("SYSSTOCKCOLLSETFREQ", "agSTOCKCOLLSETFREQ", "VNAME = '" & QuoteText(cbCollFreq.Text) & "'", myDad)
+            collFreqID = s3GBCode.GetID("SYSSTOCKCOLLSETFREQ", "agSTOCKCOLLSETFREQ", "VNAME = '" & QuoteText(cbCollFreq.Text) & "'", myDad)
 
             strUpDate = "UPDATE S3STOCKDESCRIPTION SET SDESCRIPTION = '" & s3GBCode.CheckString(txtLDesc.Text) & "', "
             strUpDate += "SSHORTDESC = '" & s3GBCode.CheckString(frmStock.txtSDesc.Text) & "',"
@@ -529,7 +529,7 @@ Public Class frmStockDetails
             strChildUpDate += " AlertText = '" & s3GBCode.CheckString(txtAlertText.Text) & "', bUNIQUE = '" & chUnique.Checked & "', bNOREPLENISH = '" & chReplen.Checked & "', "
             strChildUpDate += " iPostType = " & s3GBCode.GetID("SYSDISPATCHTYPES", "AGDISPATCHTYPES", "SNAME = '" & QuoteText(cbDefPost.SelectedItem) & "'", myDad) & ", BPOSTALITEM = '" & chPost.Checked & "', "
             strChildUpDate += " iLISTPRICERND = '" & chkboxListOptRound.Checked.ToString & "',iLISTPRICERNDOPT=" & rgListRound.SelectedIndex.ToString
-            strChildUpDate += " , SYSSTOCKCOLLSETFREQ = " & secConstInt
+            strChildUpDate += " , SYSSTOCKCOLLSETFREQ = " & collFreqID
             strChildUpDate += " WHERE SSTOCKID = " & stockID & ";"
 
             strChildUpDate += " DELETE FROM agSTOCKAVAILABILITY WHERE STOCKID = " & stockID & ";"
