@@ -838,7 +838,7 @@ Public Class frmViewUnAssignedOrds
         'needed to get the distance between 2 points
         Dim iDistX As Double
         Dim iDistY As Double
-        Dim iMixer As Double
+        Dim distance As Double
 
         If iStartX > iEndX Then
             iDistX = iStartX - iEndX
@@ -856,13 +856,13 @@ Public Class frmViewUnAssignedOrds
         iDistY = iDistY * iDistY
 
         'add it up
-        iMixer = iDistX + iDistY
+        distance = iDistX + iDistY
 
         'square root the added numbers
-        iMixer = Math.Sqrt(iMixer)
+        distance = Math.Sqrt(distance)
 
         'convert to KM
-        HowFarIsKM = iMixer / 100
+        HowFarIsKM = distance / 100
     End Function
 
     Private Sub cboxRoute_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboxRoute.SelectedIndexChanged
