@@ -370,7 +370,7 @@ Public Class frmCampaignHistory
             rs.MoveFirst()
             ' Field 0 is whichever child column taskType selected.
             childTaskID = CType(FixNullInt(rs.Fields(0).Value), Integer)
-            Dim cusomerID As Integer = CType(FixNullInt(rs.Fields("iCustID").Value), Integer)
+            Dim customerID As Integer = CType(FixNullInt(rs.Fields("iCustID").Value), Integer)
             Dim customerTYPE As Integer = CType(FixNullInt(rs.Fields("type").Value), Integer)
             'grab the role of of the assignee of the child task'
             Dim rs2 As New ADODB.Recordset()
@@ -424,7 +424,7 @@ Public Class frmCampaignHistory
                 ' 0, the task starts on day 2 and is due on day 7 at the same time of day.
                 Dim AssDate As Date = CalcDaysToComp(Date.Now, CType(rs2.Fields("startDelay").Value, Integer))
                 Dim sql As String = "insert into agtaskassign(systaskassign, systaskadmin, iparenttask, icustID, icampaignid, sysstaffid, iescalationid, sstatus, assignDate, completiondate) "
-                sql &= "values (" & newID & ", " & childTaskID & ", " & taskID & ", " & cusomerID & " ," & campID & ", " & AssID & ", " & EscID & ", 'Open', '" & Format(AssDate, cnstDTBINFORMAT & " H:mm") & "','" & Format(CalcDaysToComp(AssDate, nextTaskTime), cnstDTBINFORMAT & " H:mm") & "')"
+                sql &= "values (" & newID & ", " & childTaskID & ", " & taskID & ", " & customerID & " ," & campID & ", " & AssID & ", " & EscID & ", 'Open', '" & Format(AssDate, cnstDTBINFORMAT & " H:mm") & "','" & Format(CalcDaysToComp(AssDate, nextTaskTime), cnstDTBINFORMAT & " H:mm") & "')"
                 Dim cmd2 As New OleDbCommand
                 cmd2.Connection = myDad.myOleConnection
                 cmd2.CommandText = sql
