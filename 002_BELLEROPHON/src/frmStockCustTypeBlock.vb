@@ -134,8 +134,8 @@ Public Class frmStockCustTypeBlock
 
             ' Binding the empty Clear table first means a failed Fill leaves the grid empty rather
             ' than showing stale rows.
-            Dim sClearTarget As New DataTable("Clear")
-            gcCustTypes.DataSource = sClearTarget
+            Dim emptyTable As New DataTable("Clear")
+            gcCustTypes.DataSource = emptyTable
             sSQL = ""
 
             sSQL = "SELECT s3CUSTOMERTYPES.SYSID AS ID, s3CUSTOMERTYPES.DESCRIPTION AS [Customer Type], s3CUSTOMERTYPES.CODE AS Code, "
@@ -181,8 +181,8 @@ Public Class frmStockCustTypeBlock
                 myCursor = gvBlocked.FocusedRowHandle
             End If
 
-            Dim sClearTarget As New DataTable("Clear")
-            gcBlocked.DataSource = sClearTarget
+            Dim emptyTable As New DataTable("Clear")
+            gcBlocked.DataSource = emptyTable
 
             Dim myAdapter As OleDbDataAdapter
             Dim myTable As DataTable
@@ -285,8 +285,8 @@ Public Class frmStockCustTypeBlock
         'USE A DATATABLE TO HOLD THE DATA, NOT THE GRID..SO DATA IS NOT LOST, IF SORTING!!!
         Try
 
-            Dim sClearTarget As New DataTable("Clear")
-            gcCodeSearch.DataSource = sClearTarget
+            Dim emptyTable As New DataTable("Clear")
+            gcCodeSearch.DataSource = emptyTable
 
             Dim myAdapter As OleDbDataAdapter
             Dim myTable As DataTable
@@ -478,8 +478,8 @@ Public Class frmStockCustTypeBlock
             'USE A DATATABLE TO HOLD THE DATA, NOT THE GRID..SO DATA IS NOT LOST, IF SORTING!!!
             Try
 
-                Dim sClearTarget As New DataTable("Clear")
-                gcCurrent.DataSource = sClearTarget
+                Dim emptyTable As New DataTable("Clear")
+                gcCurrent.DataSource = emptyTable
 
                 Dim myAdapter As OleDbDataAdapter
                 Dim myTable As DataTable
@@ -534,8 +534,8 @@ Public Class frmStockCustTypeBlock
 
         Else
 
-            Dim sClearTarget As New DataTable("Clear")
-            gcCurrent.DataSource = sClearTarget
+            Dim emptyTable As New DataTable("Clear")
+            gcCurrent.DataSource = emptyTable
 
         End If
 
