@@ -1142,7 +1142,7 @@ Public Class frmStockDetails
         MyConn2.Close()
 
         iStockSYSCODE = newStockCode
-        frmStock.frmStructure.ImportImage(newStockCode.ToString, frmStock.rbTxtNewItem.EditValue)
+        frmStock.frmStructure.ImportImage(newStockCode, frmStock.rbTxtNewItem.EditValue)
 
         frmStock.getRecord(newStockCode)
         frmStock.setScreenStatus("all", frmStock.recordID, True)
