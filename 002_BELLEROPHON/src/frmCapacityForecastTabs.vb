@@ -65,7 +65,7 @@ Public Class frmCapacityForecastTabs
 
         m_sSQL = "SELECT SYSID , sTYPECODE, sTYPEDESC as 'Name'"
         m_sSQL = m_sSQL & "   FROM s3STOCKTYPES ORDER BY sTYPEDESC ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daProduct = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtProduct = New DataTable("Product Types")
@@ -103,7 +103,7 @@ Public Class frmCapacityForecastTabs
 
         m_sSQL = "SELECT SYSID, oCODE, oDESCRIPTION as 'Progress Level', oORDER"
         m_sSQL = m_sSQL & "   FROM s3ORDERPROGRESS ORDER BY oORDER ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daOrder = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtOrder = New DataTable("progress")
@@ -241,7 +241,7 @@ Public Class frmCapacityForecastTabs
                 sTemp = sTemp & "','" & s3GBCode.CheckString(tagValue)
                 sTemp = sTemp & "','" & tagviewstring
                 sTemp = sTemp & "')"
-                rsTemp.Open(sTemp, myDad.myConnection, 1, -1)
+                rsTemp.Open(sTemp, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 Call refreshGrid()
             Else
                 Exit Sub
@@ -263,7 +263,7 @@ Public Class frmCapacityForecastTabs
         m_sSQL = m_sSQL & "  FROM agCAPFORECAST  as x inner join"
         m_sSQL = m_sSQL & "  s3ORDERPROGRESS as y on x.sPROGRESS = oORDER "
         m_sSQL = m_sSQL & "  ORDER BY sSYSCAPFORECAST ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daOrder = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtOrder = New DataTable("active")
@@ -287,7 +287,7 @@ Public Class frmCapacityForecastTabs
             sTemp = sTemp & "   WHERE sSYSCAPFORECAST = '" & GridView1.GetFocusedRowCellValue("sSYSCAPFORECAST".ToString)
             sTemp = sTemp & "'"
 
-            rsTemp.Open(sTemp, myDad.myConnection, 1, -1)
+            rsTemp.Open(sTemp, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             Call refreshGrid()
         End If
@@ -389,7 +389,7 @@ Public Class frmCapacityForecastTabs
 
                     billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
                     billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    rs.Open(billingType, myDad.myConnection, 1, -1)
+                    rs.Open(billingType, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If rs.RecordCount > 0 Then
 
                         rs.MoveFirst()
@@ -464,7 +464,7 @@ Public Class frmCapacityForecastTabs
                     Dim ndate As ADODB.Recordset = New ADODB.Recordset
                     billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
                     billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    ndate.Open(billingType, myDad.myConnection, 1, -1)
+                    ndate.Open(billingType, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If ndate.RecordCount > 0 Then
 
                         ndate.MoveFirst()
