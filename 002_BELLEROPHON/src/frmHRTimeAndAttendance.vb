@@ -306,7 +306,7 @@ Public Class frmHRTimeAndAttendance
         Dim myTempImage As System.Drawing.Image = Nothing
 
         Dim strSQL As String = "SELECT a.*,b.* FROM s3STAFF a INNER JOIN s3STAFFIMAGES b ON a.SYSID=b.STAFFID where a.STAFFID='" & Replace(StaffID.ToString, "'", "''") & "'"
-        myimageAdoRs.Open(strSQL, myDad.myConnection, 1, -1)
+        myimageAdoRs.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myimageAdoRs.RecordCount > 0 Then
 
             With myAdoStream
@@ -460,7 +460,7 @@ Public Class frmHRTimeAndAttendance
         Dim rst As New ADODB.RecordsetClass
         ' Cursor type 1 (keyset) makes RecordCount return a real count. A forward-only cursor
         ' would report -1.
-        rst.Open(mySQLString, myDad.myConnection, 1, -1)
+        rst.Open(mySQLString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         If rst.RecordCount > 0 Then
             rst.MoveFirst()
@@ -719,7 +719,7 @@ Public Class frmHRTimeAndAttendance
         Try
             comboDepts.Properties.Items.Clear()
             comboStaff.Properties.Items.Clear()
-            rsttemp.Open(sSQL, myDad.myConnection, 1, -1)
+            rsttemp.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If rsttemp.RecordCount > 0 Then
                 rsttemp.MoveFirst()
@@ -739,7 +739,7 @@ Public Class frmHRTimeAndAttendance
         Try
             ' The combo items were cleared above, so both lists start empty together.
             arrStaffID.Clear()
-            rsttemp.Open(sSQL, myDad.myConnection, 1, -1)
+            rsttemp.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If rsttemp.RecordCount > 0 Then
                 rsttemp.MoveFirst()
                 While Not rsttemp.EOF
