@@ -117,7 +117,7 @@ Public Class frmMachineGroupPopUp
 
         ' Cursor type 1 is keyset. A forward-only cursor would report RecordCount as -1, and the
         ' dropdown would stay empty.
-        MyRecordset.Open(sSQL, mydad.myConnection, 1, -1)
+        MyRecordset.Open(sSQL, mydad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         Dim GroupAdapter As New OleDb.OleDbDataAdapter(sSQL, mydad.myOleConnection)
         Dim GroupTable As New DataTable("Groups")
