@@ -170,7 +170,7 @@ Public Class frmStockLevels
 
         sSQL = "SELECT * FROM s3STOCKRANGELEVELS where sStockID=" & frmStock.recordID & " AND sRANGEID=" & rangeID
 
-        myRSlevels.Open(sSQL, myDad.myConnection, 1, -1)
+        myRSlevels.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         If myRSlevels.RecordCount > 0 Then
             myRSlevels.MoveFirst()
@@ -215,7 +215,7 @@ Public Class frmStockLevels
         sSQL = "SELECT * FROM s3STOCKLOCLEVEL where sStockID=" & frmStock.recordID & " AND sCOLOURID=" & rangeID & " ORDER BY SYSID ASC"
 
 
-        myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+        myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         If myRSlevLoc.RecordCount > 0 Then
 
@@ -234,7 +234,7 @@ Public Class frmStockLevels
             locLvlID = myRSlevLoc.Fields("SYSID").Value.ToString
             sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-            myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+            myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
 
             If myRSlocation.RecordCount > 0 Then
@@ -719,7 +719,7 @@ Public Class frmStockLevels
             sSQL = sSQL & " AND SYSID >" & locLvlID & " ORDER BY SYSID ASC"
 
 
-            myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+            myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If myRSlevLoc.RecordCount > 0 Then
                 myRSlevLoc.MoveFirst()
@@ -729,7 +729,7 @@ Public Class frmStockLevels
                 locLvlID = myRSlevLoc.Fields("SYSID").Value
                 sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-                myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+                myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
 
                 If myRSlocation.RecordCount > 0 Then
@@ -802,7 +802,7 @@ Public Class frmStockLevels
                 ' first.
                 sSQL = sSQL & " AND SYSID <" & locLvlID & " ORDER BY SYSID DESC"
 
-                myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+                myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
                 If myRSlevLoc.RecordCount > 0 Then
                     myRSlevLoc.MoveFirst()
@@ -814,7 +814,7 @@ Public Class frmStockLevels
                     locLvlID = myRSlevLoc.Fields("SYSID").Value
                     sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-                    myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+                    myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
                     If myRSlocation.RecordCount > 0 Then
                         myRSlevLoc.MoveFirst()
