@@ -33,7 +33,7 @@ Public Class myPurchasingMenu
         strQuery &= "LEFT OUTER JOIN "
         strQuery &= "s3STAFF ON s3PURCHASINGPOWER.STAFFID = s3STAFF.STAFFID "
         strQuery &= "WHERE s3STAFF.USERid ='" & Str(myDad.UserId) & "'"
-        aRs.Open(strQuery, myDad.myConnection, 1, -1, -1)
+        aRs.Open(strQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, ADODB.CommandTypeEnum.adCmdUnspecified)
         ' Only the value "Y" bars the user. Only the first returned row is read, and any other
         ' ONSTOP value lets the user through.
         If Not aRs.EOF AndAlso Not IsDBNull(aRs.Fields("ONSTOP").Value) AndAlso aRs.Fields("ONSTOP").Value = "Y" Then bBarred = True
