@@ -222,7 +222,7 @@ Public Class frmLabels
 
     Private Sub tbItemCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
           Handles tbItemCode.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
 
             GetItem()
             ' The box is cleared even after a failed scan, so the next scan starts empty.
