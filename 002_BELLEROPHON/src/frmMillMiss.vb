@@ -296,8 +296,8 @@ Public Class frmMillMiss
     End Sub
 
     Private Sub tbPartID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbPartID.KeyDown
-        ' Key 13 (Enter) runs the search.
-        If e.KeyValue = 13 Then btFind.PerformClick()
+        ' Enter runs the search.
+        If e.KeyValue = Keys.Enter Then btFind.PerformClick()
     End Sub
 
     Private Sub cbReason_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbReason.DropDown
