@@ -161,11 +161,11 @@ Public Class frmBatchSched
                 ' Column 0 (zero width) holds BATCHSEQ and column 1 holds BATCHNO. The move, print
                 ' and order code all read these sub-item indexes: 2 date, 4 colour, 5 parts, 6
                 ' cut, 8 status.
-                lview = New ListViewItem(CType(myBatchRS.Fields("BATCHSEQ").Value, Object).ToString)
+                lview = New ListViewItem(myBatchRS.Fields("BATCHSEQ").Value.ToString)
                 lview.UseItemStyleForSubItems = False
-                lview.SubItems.Add(CType(myBatchRS.Fields("BATCHNO").Value, Object).ToString)
-                lview.SubItems.Add(CType(myBatchRS.Fields("dDATE").Value, Object).ToString)
-                lview.SubItems.Add(CType(myBatchRS.Fields("dTIME").Value, Object).ToString)
+                lview.SubItems.Add(myBatchRS.Fields("BATCHNO").Value.ToString)
+                lview.SubItems.Add(myBatchRS.Fields("dDATE").Value.ToString)
+                lview.SubItems.Add(myBatchRS.Fields("dTIME").Value.ToString)
                 ' Joins the names of every colour used in the batch, such as "White, Oak". The
                 ' variable is varchar(100), so a longer list is cut short.
                 Dim myColourSQL As String = "DECLARE @ColourList varchar(100) " & vbCrLf _
@@ -183,8 +183,8 @@ Public Class frmBatchSched
                 ' above, read as an ARGB integer.
                 lview.SubItems.Add(CStr(myColourCommand.ExecuteScalar), Color.Black, Color.FromArgb(CInt(myBatchRS.Fields("color").Value)), New Font(lview.Font, FontStyle.Bold))
 
-                lview.SubItems.Add(CType(myBatchRS.Fields("PARTS").Value, Object).ToString)
-                lview.SubItems.Add(CType(myBatchRS.Fields("CUT").Value, Object).ToString)
+                lview.SubItems.Add(myBatchRS.Fields("PARTS").Value.ToString)
+                lview.SubItems.Add(myBatchRS.Fields("CUT").Value.ToString)
                 ' myCut here means parts still to cut. For example, PARTS 40 and CUT 15 gives 25
                 ' and the status "Cutting".
                 myCut = myBatchRS.Fields("PARTS").Value - myBatchRS.Fields("CUT").Value
@@ -209,7 +209,7 @@ Public Class frmBatchSched
                 Else
                     lview.SubItems.Add("Normal", Color.Blue, lbBatchShed.BackColor, New Font(lview.Font, FontStyle.Bold))
                 End If
-                lview.SubItems.Add(CType(myBatchRS.Fields("USER").Value, Object).ToString)
+                lview.SubItems.Add(myBatchRS.Fields("USER").Value.ToString)
                 ' Sub-item 8 is the status. Complete rows keep the regular weight; all other rows
                 ' are made bold.
                 If lview.SubItems(8).Text = "Complete" Then
@@ -236,7 +236,7 @@ Public Class frmBatchSched
         Next
         lTot.Text = "Total Parts : " + myTot.ToString
         lCut.Text = "Total Cut : " + myCut.ToString
-        lRemain.Text = "Total Remain : " + CInt(myTot - myCut).ToString
+        lRemain.Text = "Total Remain : " + (myTot - myCut).ToString
         Try
             myBatchRS.Close()
         Catch ex As Exception
@@ -428,7 +428,7 @@ Public Class frmBatchSched
             Dim lview As ListViewItem
             'gets information into the listview from the database
             While Not myBatchRS.EOF
-                lview = New ListViewItem(CType(myBatchRS.Fields("ORDERID").Value, Object).ToString)
+                lview = New ListViewItem(myBatchRS.Fields("ORDERID").Value.ToString)
                 ' The colour list is per batch, so every order row shows all colours of the batch.
                 Dim myColourSQL As String = "DECLARE @ColourList varchar(100) " & vbCrLf _
                    & "SELECT @ColourList = COALESCE(@ColourList + ', ', '') +  " & vbCrLf _
@@ -442,8 +442,8 @@ Public Class frmBatchSched
                 ' The cell colour is copied from the selected batch row, so a batch row must be
                 ' selected.
                 lview.SubItems.Add(CStr(myColourCommand.ExecuteScalar), Color.Black, lbBatchShed.SelectedItems(0).SubItems(4).BackColor, New Font(lview.Font, FontStyle.Bold))
-                lview.SubItems.Add(CType(myBatchRS.Fields("PARTS").Value, Object).ToString)
-                lview.SubItems.Add(CType(myBatchRS.Fields("UNITS").Value, Object).ToString)
+                lview.SubItems.Add(myBatchRS.Fields("PARTS").Value.ToString)
+                lview.SubItems.Add(myBatchRS.Fields("UNITS").Value.ToString)
                 lview.UseItemStyleForSubItems = False
                 lvOrders.Items.Add(lview)
                 myBatchRS.MoveNext()
