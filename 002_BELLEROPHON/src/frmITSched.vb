@@ -459,7 +459,7 @@ Public Class frmITSched
                 rs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 Dim lCount As Long = rs.RecordCount
                 lviewJobs.Items.Clear()
-                lblJobStats.Text = Format(CType(dDate, Date), "ddd, dd MMM yyyy") & " has " & lCount.ToString & " job(s)"
+                lblJobStats.Text = Format(dDate, "ddd, dd MMM yyyy") & " has " & lCount.ToString & " job(s)"
                 For i = 1 To lCount
                     ' Str puts a leading space before non-negative numbers, so the Job No text
                     ' carries one. JumpToJob passes that text on as JumpJobNo.
