@@ -357,7 +357,7 @@ Public Class frmStockLevels
     End Sub
     Private Sub btnColourNewLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewLoc.Click
 
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
             If grdViewLevels.FocusedRowHandle >= 0 Then
                 If Not frmStock.bLoading Then Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
@@ -447,7 +447,7 @@ Public Class frmStockLevels
 
     End Sub
     Private Sub btnColourBase_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBase.Click
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
 
             Dim bStillUpdating As Boolean = False
 
@@ -525,7 +525,7 @@ Public Class frmStockLevels
     End Sub
     Private Sub btnColourRemLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemLoc.Click
 
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
 
             Dim myCMD As New OleDbCommand
             myCMD.Connection = myDad.myOleConnection
@@ -933,14 +933,14 @@ Public Class frmStockLevels
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim hText As String
         Try
-            hText = CType(sender, Object).text
+            hText = sender.text
         Catch ex As Exception
             hText = "Help"
         End Try
 
         ' Controls without text, or whose text cannot be read, fall back to "Help".
         If hText = "" Then hText = "Help"
-        ShowHelp(Me.Name, CType(sender, Object).Name, myDad, hText, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, hText, Nothing)
     End Sub
     ''' <summary>
     ''' Walks every nested control so hover help reaches controls inside panels and split containers
