@@ -28,7 +28,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btnManageRoutes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManageRoutes.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmManageRoutes
@@ -59,7 +59,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btnRouteSched_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRouteSched.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmDispSched
@@ -87,7 +87,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btnAssignOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssignOrders.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmAssignOrders
@@ -114,7 +114,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub bGoodsIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bGoodsIn.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmGoodsIn
@@ -152,7 +152,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btBoxColl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBoxColl.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmFOCOLL
@@ -178,7 +178,7 @@ Public Class myDispatchMenu
     End Sub
 
     Private Sub btDispNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDispNotes.Click
-        If CanUserAccess(myDad, Me.Name, CType(sender, Object).name, myDad.UserId.ToString, False) = False Then
+        If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then
             Exit Sub
         End If
         Dim newFrmBlank As New frmDispNotes
@@ -214,14 +214,14 @@ Public Class myDispatchMenu
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim myControl As String
         Try
-            myControl = CType(sender, Object).text
+            myControl = sender.text
         Catch ex As Exception
             myControl = "Help"
         End Try
         If myControl = "" Then
             myControl = "Help"
         End If
-        ShowHelp(Me.Name, CType(sender, Object).Name, myDad, myControl, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, myControl, Nothing)
     End Sub
 
     Private Sub ItterateControls(ByVal ParentCont As Control)
