@@ -360,7 +360,7 @@ Public Class frmCapacityForecastTabs
 
     Private Sub refreshSchedBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles refreshSchedBtn.Click
 
-        Dim billingType As String
+        Dim forecastSQL As String
         Me.Cursor = Cursors.WaitCursor
         Dim itemCount As Integer = 0
         SchedulerStorage1.Appointments.Clear()
@@ -387,9 +387,9 @@ Public Class frmCapacityForecastTabs
                 If day < 5 Then
                     startDate = startDate.AddDays(1)
 
-                    billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
-                    billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    rs.Open(billingType, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                    forecastSQL = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
+                    forecastSQL = forecastSQL & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
+                    rs.Open(forecastSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If rs.RecordCount > 0 Then
 
                         rs.MoveFirst()
@@ -461,21 +461,21 @@ Public Class frmCapacityForecastTabs
                     rs.Close()
                 ElseIf day = 6 Then
                     startDate = startDate.AddDays(1)
-                    Dim ndate As ADODB.Recordset = New ADODB.Recordset
-                    billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
-                    billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    ndate.Open(billingType, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
-                    If ndate.RecordCount > 0 Then
+                    Dim forecastRS As ADODB.Recordset = New ADODB.Recordset
+                    forecastSQL = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
+                    forecastSQL = forecastSQL & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
+                    forecastRS.Open(forecastSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                    If forecastRS.RecordCount > 0 Then
 
-                        ndate.MoveFirst()
+                        forecastRS.MoveFirst()
 
-                        For itemfound = 0 To ndate.RecordCount - 1
+                        For itemfound = 0 To forecastRS.RecordCount - 1
                             itemCount = itemCount + 1
                             Dim app As DevExpress.XtraScheduler.Appointment = SchedulerStorage1.CreateAppointment(DevExpress.XtraScheduler.AppointmentType.Normal)
                             Dim countr As Long = (results(week, 0, itemfound) + results(week, 1, itemfound) + results(week, 2, itemfound) + results(week, 3, itemfound) + results(week, 4, itemfound))
                             Dim countu As Long = (Unpacked(week, 0, itemfound) + Unpacked(week, 1, itemfound) + Unpacked(week, 2, itemfound) + Unpacked(week, 3, itemfound) + Unpacked(week, 4, itemfound))
                             app.AllDay = True
-                            app.Subject = ndate.Fields("sLABEL").Value.ToString & ": " & countr & "/" & countu
+                            app.Subject = forecastRS.Fields("sLABEL").Value.ToString & ": " & countr & "/" & countu
                             app.Start = startDate
                             app.End = startDate
                             SchedulerStorage1.Appointments.Add(app)
@@ -496,11 +496,11 @@ Public Class frmCapacityForecastTabs
                                     SchedulerStorage1.Appointments.Items(itemCount - 1).LabelId = 3
                                 End If
                             End If
-                            ndate.MoveNext()
+                            forecastRS.MoveNext()
                         Next
 
                     End If
-                    ndate.Close()
+                    forecastRS.Close()
                 Else
                     startDate = startDate.AddDays(1)
                 End If
