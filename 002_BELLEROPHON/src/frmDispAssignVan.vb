@@ -303,7 +303,7 @@ Public Class frmDispAssignVan
         ' The timer is paused so the five-minute refresh cannot clear and rebuild the lists while
         ' the loop below reads selected items by index; it is re-enabled at the end on every path.
         tRefreshLists.Enabled = False
-        Dim mb As Boolean = False
+        Dim bAssigned As Boolean = False
         ' A return of 1 is taken as the Yes answer.
         If cMsgBox("Yes", "No", "Assign Van '" & lviewVans.SelectedItems(0).SubItems(1).Text & "' to the " & lviewScheduledRoutes.SelectedItems.Count.ToString & " Selected Scheduled Routes?", "Confirm Assignment", False, False) = 1 Then
             ' Each selected route is checked and inserted on its own. A past date, an existing van
@@ -347,7 +347,7 @@ Public Class frmDispAssignVan
                                 cmd.Connection = .myOleConnection
                                 cmd.ExecuteScalar()
 
-                                mb = True
+                                bAssigned = True
                             Catch ex As Exception
                                 cMsgBoxOK("Ok", "There was an Error Assigning the Van.", "Error", False, False)
                             End Try
@@ -356,9 +356,9 @@ Public Class frmDispAssignVan
 
                 End If
             Next
-            ' mb is set by the first successful insert, so the list refresh and confirmation
+            ' bAssigned is set by the first successful insert, so the list refresh and confirmation
             ' appear if at least one route was assigned, even when others failed.
-            If mb = True Then 'if true then there was a successful assignement
+            If bAssigned = True Then 'if true then there was a successful assignement
                 PopVanAssignments()
                 cMsgBoxOK("Ok", "The Van was Assigned to the Selected Routes.", "Assignment Confirmed", False, False)
             End If
