@@ -408,14 +408,14 @@ Public Class frmTaskAssign
     End Sub
 
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim tt As String
+        Dim helpText As String
         Try
-            tt = sender.text
+            helpText = sender.text
         Catch ex As Exception
-            tt = "Help"
+            helpText = "Help"
         End Try
-        If tt = "" Then tt = "Help"
-        s3GBCode.ShowHelp(Me.Name, sender.Name, Me.myDad, tt, Nothing)
+        If helpText = "" Then helpText = "Help"
+        s3GBCode.ShowHelp(Me.Name, sender.Name, Me.myDad, helpText, Nothing)
     End Sub
     Private Sub ItterateControls(ByVal ParentCont As Control)
         Dim iCont As Control
