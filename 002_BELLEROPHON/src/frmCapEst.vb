@@ -83,7 +83,7 @@ Public Class frmCapEst
     End Sub
     Private Sub UpdateList()
 
-        Dim tqq As ADODB.Recordset = New ADODB.Recordset
+        Dim countRS As ADODB.Recordset = New ADODB.Recordset
         Dim sqll As String = ""
         Dim iBox As Int16
         Dim sqlSTR As String = ""
@@ -167,33 +167,33 @@ Public Class frmCapEst
 
                 ' A keyset cursor is used so that RecordCount returns the real row count. The
                 ' checks below depend on that count.
-                tqq.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                countRS.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
-                If tqq.RecordCount > 0 Then
+                If countRS.RecordCount > 0 Then
                     Dim j As Integer
-                    tqq.MoveFirst()
+                    countRS.MoveFirst()
 
 
                     sqlSTR = tmppstr
 
                     ' The query filters on a single sACTDATE and groups by it, so at most one row
                     ' comes back and this loop runs once or not at all.
-                    For j = 1 To tqq.RecordCount
+                    For j = 1 To countRS.RecordCount
 
-                        sqlSTR = sqlSTR & s12 & s4 & tqq.Fields("cNT").Value.ToString() & " Units"
+                        sqlSTR = sqlSTR & s12 & s4 & countRS.Fields("cNT").Value.ToString() & " Units"
                         If i = 0 Then
-                            iUnitTot0 = iUnitTot0 + tqq.Fields("cNT").Value
+                            iUnitTot0 = iUnitTot0 + countRS.Fields("cNT").Value
                         End If
                         If i = 1 Then
-                            iUnitTot1 = iUnitTot1 + tqq.Fields("cNT").Value
+                            iUnitTot1 = iUnitTot1 + countRS.Fields("cNT").Value
                         End If
                         If i = 2 Then
-                            iUnitTot2 = iUnitTot2 + tqq.Fields("cNT").Value
+                            iUnitTot2 = iUnitTot2 + countRS.Fields("cNT").Value
                         End If
                         If i = 3 Then
-                            iUnitTot3 = iUnitTot3 + tqq.Fields("cNT").Value
+                            iUnitTot3 = iUnitTot3 + countRS.Fields("cNT").Value
                         End If
-                        tqq.MoveNext()
+                        countRS.MoveNext()
                     Next
 
                     schedEst.SetBoxText((i * 7) + L1Count + 1, sqlSTR)
@@ -204,7 +204,7 @@ Public Class frmCapEst
                     sqlSTR = sqlSTR & s12 & s4 & "0 Units"
                 End If
 
-                tqq.Close()
+                countRS.Close()
                 'FLATPACKS
                 sqll = "SELECT COUNT(o.SYSID) as cNT,i.sACTDATE  " & _
                                "from s3ORDERDETAIL o " & _
@@ -214,30 +214,30 @@ Public Class frmCapEst
                                "WHERE (t.sTYPECODE='12') and sACTDATE='" & Format(schedEst.dStartDate.AddDays((i * 7) + L1Count), "MM/dd/yyyy") & "'" & _
                                "GROUP BY i.sACTDATE "
 
-                tqq.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                countRS.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
-                If tqq.RecordCount > 0 Then
+                If countRS.RecordCount > 0 Then
 
                     Dim j As Integer
 
-                    tqq.MoveFirst()
+                    countRS.MoveFirst()
                     sqlPF = tmppstr
 
-                    For j = 1 To tqq.RecordCount
-                        sqlPF = sqlPF & s12 & s12 & s4 & tqq.Fields("cNT").Value.ToString() & " Flat packs"
+                    For j = 1 To countRS.RecordCount
+                        sqlPF = sqlPF & s12 & s12 & s4 & countRS.Fields("cNT").Value.ToString() & " Flat packs"
                         If i = 0 Then
-                            iUnitFPTot0 = iUnitFPTot0 + tqq.Fields("cNT").Value
+                            iUnitFPTot0 = iUnitFPTot0 + countRS.Fields("cNT").Value
                         End If
                         If i = 1 Then
-                            iUnitFPTot1 = iUnitFPTot1 + tqq.Fields("cNT").Value
+                            iUnitFPTot1 = iUnitFPTot1 + countRS.Fields("cNT").Value
                         End If
                         If i = 2 Then
-                            iUnitFPTot2 = iUnitFPTot2 + tqq.Fields("cNT").Value
+                            iUnitFPTot2 = iUnitFPTot2 + countRS.Fields("cNT").Value
                         End If
                         If i = 3 Then
-                            iUnitFPTot3 = iUnitFPTot3 + tqq.Fields("cNT").Value
+                            iUnitFPTot3 = iUnitFPTot3 + countRS.Fields("cNT").Value
                         End If
-                        tqq.MoveNext()
+                        countRS.MoveNext()
                     Next
 
                     schedEst.SetBoxText((i * 7) + L1Count + 1, sqlPF)
@@ -246,7 +246,7 @@ Public Class frmCapEst
                     sqlPF = sqlPF & s12 & s12 & s4 & "0 Flat packs"
                 End If
 
-                tqq.Close()
+                countRS.Close()
 
 
                 'SERVICE UNITS
@@ -259,29 +259,29 @@ Public Class frmCapEst
                         "WHERE (t.sTYPECODE='1') and (x.sLEVEL3='27377432') and sACTDATE='" & Format(schedEst.dStartDate.AddDays((i * 7) + L1Count), "MM/dd/yyyy") & "' " & _
                         "GROUP BY i.sACTDATE "
 
-                tqq.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                countRS.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
-                If tqq.RecordCount > 0 Then
+                If countRS.RecordCount > 0 Then
                     Dim j As Integer
 
-                    tqq.MoveFirst()
+                    countRS.MoveFirst()
                     sqlSU = tmppstr
 
-                    For j = 1 To tqq.RecordCount
-                        sqlSU = sqlSU & s12 & s12 & s4 & tqq.Fields("cNT").Value.ToString() & " Service units"
+                    For j = 1 To countRS.RecordCount
+                        sqlSU = sqlSU & s12 & s12 & s4 & countRS.Fields("cNT").Value.ToString() & " Service units"
                         If i = 0 Then
-                            iUnitSOTot0 = iUnitSOTot0 + tqq.Fields("cNT").Value
+                            iUnitSOTot0 = iUnitSOTot0 + countRS.Fields("cNT").Value
                         End If
                         If i = 1 Then
-                            iUnitSOTot1 = iUnitSOTot1 + tqq.Fields("cNT").Value
+                            iUnitSOTot1 = iUnitSOTot1 + countRS.Fields("cNT").Value
                         End If
                         If i = 2 Then
-                            iUnitSOTot2 = iUnitSOTot2 + tqq.Fields("cNT").Value
+                            iUnitSOTot2 = iUnitSOTot2 + countRS.Fields("cNT").Value
                         End If
                         If i = 3 Then
-                            iUnitSOTot3 = iUnitSOTot3 + tqq.Fields("cNT").Value
+                            iUnitSOTot3 = iUnitSOTot3 + countRS.Fields("cNT").Value
                         End If
-                        tqq.MoveNext()
+                        countRS.MoveNext()
                     Next
 
                     schedEst.SetBoxText((i * 7) + L1Count + 1, sqlSU)
@@ -290,7 +290,7 @@ Public Class frmCapEst
                     sqlSU = sqlSU & s12 & s12 & s4 & "0 Service units"
                 End If
 
-                tqq.Close()
+                countRS.Close()
 
                 'unit NOT PACKED
                 sqll = "SELECT COUNT(o.SYSID) AS cNT, i.sACTDATE "
@@ -307,37 +307,37 @@ Public Class frmCapEst
                         " OR ISNULL(s3ORDERPROGRESS.SYSID,0)=" & cnstMISSING & ")"
                 sqll &= "GROUP BY i.sACTDATE"
 
-                tqq.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                countRS.Open(sqll, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
-                If tqq.RecordCount > 0 Then
+                If countRS.RecordCount > 0 Then
 
                     Dim j As Integer
-                    tqq.MoveFirst()
+                    countRS.MoveFirst()
 
 
-                    For j = 1 To tqq.RecordCount
+                    For j = 1 To countRS.RecordCount
                         If i = 0 Then
-                            iUnitsNotPacked0 = iUnitsNotPacked0 + tqq.Fields("cNT").Value
+                            iUnitsNotPacked0 = iUnitsNotPacked0 + countRS.Fields("cNT").Value
                         End If
                         If i = 1 Then
-                            iUnitsNotPacked1 = iUnitsNotPacked1 + tqq.Fields("cNT").Value
+                            iUnitsNotPacked1 = iUnitsNotPacked1 + countRS.Fields("cNT").Value
                         End If
                         If i = 2 Then
-                            iUnitsNotPacked2 = iUnitsNotPacked2 + tqq.Fields("cNT").Value
+                            iUnitsNotPacked2 = iUnitsNotPacked2 + countRS.Fields("cNT").Value
                         End If
                         If i = 3 Then
-                            iUnitsNotPacked3 = iUnitsNotPacked3 + tqq.Fields("cNT").Value
+                            iUnitsNotPacked3 = iUnitsNotPacked3 + countRS.Fields("cNT").Value
                         End If
 
                         ' In the colour table, \cf3 is green and \cf2 is dark red. A zero count is
                         ' shown in green and any other count in dark red.
-                        If tqq.Fields("cNT").Value = 0 Then
-                            sqlNP = sqlNP & s12 & s9 & tqq.Fields("cNT").Value.ToString() & " Not Packed"
+                        If countRS.Fields("cNT").Value = 0 Then
+                            sqlNP = sqlNP & s12 & s9 & countRS.Fields("cNT").Value.ToString() & " Not Packed"
                         Else
-                            sqlNP = sqlNP & s12 & s5 & tqq.Fields("cNT").Value.ToString() & " Not Packed"
+                            sqlNP = sqlNP & s12 & s5 & countRS.Fields("cNT").Value.ToString() & " Not Packed"
                         End If
 
-                        tqq.MoveNext()
+                        countRS.MoveNext()
                     Next
 
                 Else
@@ -346,7 +346,7 @@ Public Class frmCapEst
                 End If
 
 
-                tqq.Close()
+                countRS.Close()
 
 
                 ' Only this call decides what a day box finally shows. It overwrites the partial
