@@ -374,10 +374,10 @@ Public Class frmStockTake
                     ' Rows with no count entered are skipped entirely.
                     If dgvItem.Cells(7).Value Is DBNull.Value Then
                     Else
-                        Dim iLOLC As Integer = dgvItem.Cells(7).Value
+                        Dim iCounted As Integer = dgvItem.Cells(7).Value
                         ' The difference between count and expected level. Example: expected
                         ' 10, counted 7 gives -3.
-                        Dim iToMove As Integer = iLOLC - iLevel
+                        Dim iToMove As Integer = iCounted - iLevel
                         Dim strTable As String
                         Dim strRealField As String
 
@@ -413,7 +413,7 @@ Public Class frmStockTake
 
                                 ' now to update lolc level
                                 strSQL = "UPDATE s3STOCKLOCLEVEL set sNOATLOCATION=? WHERE sSTOCKID=? AND sCOLOURID=? AND sLOCATIONID=?"
-                                ExecScalar(myCommand, strSQL, iLOLC, sItemID, slocID, sLocName)
+                                ExecScalar(myCommand, strSQL, iCounted, sItemID, slocID, sLocName)
                                 ' now to update live lc
 
                                 strSQL = "UPDATE " & strTable & " set sCURRENT=sCURRENT+ ? WHERE sSTOCKID=? AND " & strRealField & "=?"
@@ -448,7 +448,7 @@ Public Class frmStockTake
 
                                 ' now to update lolc level
                                 strSQL = "UPDATE s3STOCKLOCLEVEL set sNOATLOCATION=? WHERE sSTOCKID=? AND sCOLOURID=? AND sLOCATIONID=?"
-                                ExecScalar(myCommand, strSQL, iLOLC, sItemID, slocID, sLocName)
+                                ExecScalar(myCommand, strSQL, iCounted, sItemID, slocID, sLocName)
                                 ' now to update live lc
 
                                 strSQL = "UPDATE " & strTable & " set sCURRENT=sCURRENT+ ? WHERE sSTOCKID=? AND " & strRealField & "=?"
@@ -508,8 +508,8 @@ Public Class frmStockTake
                     Dim iLevel As Integer = dgvItem.Cells(6).Value
                     If dgvItem.Cells(7).Value Is DBNull.Value Then
                     Else
-                        Dim iLOLC As Integer = dgvItem.Cells(7).Value
-                        Dim iToMove As Integer = iLOLC - iLevel
+                        Dim iCounted As Integer = dgvItem.Cells(7).Value
+                        Dim iToMove As Integer = iCounted - iLevel
                         Dim strTable As String
                         Dim strRealField As String
 
