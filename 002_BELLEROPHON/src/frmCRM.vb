@@ -10,48 +10,48 @@ Public Class frmCRM
         Loop
         XtraTabControl1.SelectedTabPage = XtraTabPage2
 
-        Dim vartt As New frmCusts    ' Declare a new instance of a form.
+        Dim custForm As New frmCusts    ' Declare a new instance of a form.
         ' A Form must stop being top-level before it can be added to another control's Controls
         ' collection.
-        vartt.TopLevel = False
-        vartt.Visible = True
-        vartt.Dock = DockStyle.Fill
-        vartt.BringToFront()
-        vartt.bCRMMod = True
-        vartt.myDad = myDad
-        XtraTabPage2.Controls.Add(vartt)
+        custForm.TopLevel = False
+        custForm.Visible = True
+        custForm.Dock = DockStyle.Fill
+        custForm.BringToFront()
+        custForm.bCRMMod = True
+        custForm.myDad = myDad
+        XtraTabPage2.Controls.Add(custForm)
 
     End Sub
     Public Sub frmInit()
         XtraTabPage2.Controls.Clear()
         XtraTabControl1.SelectedTabPage = XtraTabPage2
 
-        Dim vartt As New frmCusts    ' Declare a new instance of a form.
-        vartt.TopLevel = False
-        vartt.Visible = True
-        vartt.Dock = DockStyle.Fill
-        vartt.BringToFront()
-        vartt.bCRMMod = True
-        vartt.myDad = myDad
+        Dim custForm As New frmCusts    ' Declare a new instance of a form.
+        custForm.TopLevel = False
+        custForm.Visible = True
+        custForm.Dock = DockStyle.Fill
+        custForm.BringToFront()
+        custForm.bCRMMod = True
+        custForm.myDad = myDad
         ' The ID is set before FormStart runs so that the embedded screen loads this customer.
-        vartt.iCustID = custID
-        XtraTabPage2.Controls.Add(vartt)
-        vartt.FormStart()
+        custForm.iCustID = custID
+        XtraTabPage2.Controls.Add(custForm)
+        custForm.FormStart()
     End Sub
     Public Sub custInfo()
         XtraTabPage2.Controls.Clear()
         XtraTabControl1.SelectedTabPage = XtraTabPage2
 
-        Dim vartt As New frmCusts    ' Declare a new instance of a form.
-        vartt.TopLevel = False
-        vartt.Visible = True
-        vartt.Dock = DockStyle.Fill
-        vartt.BringToFront()
-        vartt.bCRMMod = True
-        vartt.myDad = myDad
-        vartt.iCustID = custID
-        XtraTabPage2.Controls.Add(vartt)
-        vartt.GetFirstRec()
+        Dim custForm As New frmCusts    ' Declare a new instance of a form.
+        custForm.TopLevel = False
+        custForm.Visible = True
+        custForm.Dock = DockStyle.Fill
+        custForm.BringToFront()
+        custForm.bCRMMod = True
+        custForm.myDad = myDad
+        custForm.iCustID = custID
+        XtraTabPage2.Controls.Add(custForm)
+        custForm.GetFirstRec()
     End Sub
     ''' <summary>
     ''' Each cleanup step has its own Try, so a failure in the first (for example myMum not set)
@@ -250,28 +250,28 @@ Public Class frmCRM
         Do While XtraTabPage2.Controls.Count > 0
             XtraTabPage2.Controls(0).Dispose()
         Loop
-        Dim vartt As New frmViewTasks    ' Declare a new instance of a form.
-        vartt.myDad = myDad
+        Dim tasksForm As New frmViewTasks    ' Declare a new instance of a form.
+        tasksForm.myDad = myDad
 
         Dim sExtCRMTypes As String = s3GBCode.GetText("sVAL", "s3ZCONST", "NAME='CRMEXTTYPE'", myDad)
         ' This is a case-insensitive substring test: the user's department only has to appear
         ' somewhere in the CRMEXTTYPE value.
         If InStr(sExtCRMTypes, myDad.UserDept, CompareMethod.Text) > 0 Then
-            vartt.userType = "Next"
+            tasksForm.userType = "Next"
         Else
-            vartt.userType = "Normal"
+            tasksForm.userType = "Normal"
         End If
 
-        vartt.view = "cust"
+        tasksForm.view = "cust"
         ' This relies on a customer being selected; the button is only shown after a selection
         ' that has at least one task.
-        vartt.userID = CInt(lsbCustFoundID.SelectedItem)
-        vartt.TopLevel = False
-        vartt.Visible = True
-        vartt.Dock = DockStyle.Fill
-        vartt.BringToFront()
-        vartt.nextCustomer()
-        XtraTabPage2.Controls.Add(vartt)
+        tasksForm.userID = CInt(lsbCustFoundID.SelectedItem)
+        tasksForm.TopLevel = False
+        tasksForm.Visible = True
+        tasksForm.Dock = DockStyle.Fill
+        tasksForm.BringToFront()
+        tasksForm.nextCustomer()
+        XtraTabPage2.Controls.Add(tasksForm)
     End Sub
 
     Private Sub XtraTabControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XtraTabControl1.Click
