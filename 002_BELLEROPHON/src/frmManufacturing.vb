@@ -454,19 +454,19 @@ Public Class frmManufacturing
     ''' Shows help for the hovered control. Its Text is used as the caption.
     ''' </summary>
     Private Sub DoHelp(ByVal sender As Object, ByVal e As EventArgs)
-        Dim thCap As String
+        Dim helpText As String
         ' Text is read late-bound, so a sender without that member falls back to "Help" instead of
         ' failing.
         Try
-            thCap = sender.text
+            helpText = sender.text
 
         Catch ex As Exception
-            thCap = "Help"
+            helpText = "Help"
         End Try
         ' Controls with an empty Text also get the "Help" caption.
-        If thCap = "" Then thCap = "Help"
+        If helpText = "" Then helpText = "Help"
         ' Name is also read late-bound and is not inside the Try.
-        ShowHelp(Me.Name, sender.Name, myDad, thCap, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, helpText, Nothing)
     End Sub
     ''' <summary>
     ''' Walks the whole control tree, children first. Containers get the hover handler as well as
