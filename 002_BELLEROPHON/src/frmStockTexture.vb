@@ -273,7 +273,7 @@ Public Class frmStockTexture
         myStr = "SELECT " & myField & " FROM " & myTable & " WHERE " & myWhere
         ' Cursor type 1 is adOpenKeyset. A keyset cursor is needed for RecordCount to return the
         ' real row count, not -1.
-        rs.Open(myStr, myMain.myConnection, 1)
+        rs.Open(myStr, myMain.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
 
         If rs.RecordCount > 0 Then
             Try
