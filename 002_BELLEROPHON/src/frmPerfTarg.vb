@@ -120,7 +120,7 @@ Public Class frmPerfTarg
         datBookDate = Now.Date
         ' Cursor type 1 is a keyset cursor, which reports RecordCount. The loop below relies on
         ' that count.
-        myNewRecordset.Open(SQLSTRING, myDad.myConnection, 1)
+        myNewRecordset.Open(SQLSTRING, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
         If myNewRecordset.RecordCount > 0 Then
             ' Every row is checked, so the last period covering today decides the year. If none
             ' covers today, the result is an empty string.
