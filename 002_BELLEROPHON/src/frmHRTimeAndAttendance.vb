@@ -310,11 +310,11 @@ Public Class frmHRTimeAndAttendance
         If myimageAdoRs.RecordCount > 0 Then
 
             With myAdoStream
-                .Type = 1 'Format as image.
+                .Type = ADODB.StreamTypeEnum.adTypeBinary 'Format as image.
                 .Open()
 
                 .Write(myimageAdoRs.Fields("IMAGE"))
-                .SaveToFile("newtempPrint12345.jpg", 2)
+                .SaveToFile("newtempPrint12345.jpg", ADODB.SaveOptionsEnum.adSaveCreateOverWrite)
                 .Close()
             End With
             myAdoStream = Nothing
