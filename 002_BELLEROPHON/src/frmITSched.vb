@@ -155,7 +155,7 @@ Public Class frmITSched
     Private Sub PopSched()
         Try
             Dim rs As New ADODB.Recordset
-            Dim sd As String, sa As String, sSQL As String
+            Dim sRtfHead As String, sBoxText As String, sSQL As String
             ' RTF Text Formatters
             Dim sFontHead As String, sColorTable As String, sFontSize As String
             Dim sStandard As String, sBlue As String, sTeal As String, sGreen As String, sOrange As String
@@ -179,7 +179,7 @@ Public Class frmITSched
             sBold = "\b "
             sUnBold = "\b0 "
             sCRLF = "\par "
-            sd = sFontHead & sColorTable & sFontSize & sStandard
+            sRtfHead = sFontHead & sColorTable & sFontSize & sStandard
             dDateStart = ITSched.dStartDate
             Dim dbJob As Date
             ' One query per calendar box. Box i shows dStartDate plus i-1 days.
@@ -222,9 +222,9 @@ Public Class frmITSched
                 rs.Open(sSQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 lCount = rs.RecordCount
 
-                sa = sd
+                sBoxText = sRtfHead
 
-                sa = sa & sBold & lCount.ToString & " Job(s)"
+                sBoxText = sBoxText & sBold & lCount.ToString & " Job(s)"
                 For j = 1 To lCount
                     If cboxStatus.Text <> "COMPLETED" Then
                         iDiffToday = 0
@@ -243,13 +243,13 @@ Public Class frmITSched
                         iDiffToday = iDiffToday + 1
                         If iDiffToday < 0 Then iDiffToday = 0
                         If iDiffNow > 0 Then
-                            sa = sa & sGreen & sCRLF & sBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
+                            sBoxText = sBoxText & sGreen & sCRLF & sBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
                         End If
                         If iDiffNow <= 0 And iDiffNow >= -3 Then
-                            sa = sa & sTeal & sCRLF & sBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
+                            sBoxText = sBoxText & sTeal & sCRLF & sBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
                         End If
                         If iDiffNow <= -4 Then
-                            sa = sa & sOrange & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
+                            sBoxText = sBoxText & sOrange & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value) & "(" & iDiffToday.ToString & ")"
                         End If
                     Else
                         iDiffToday = 0
@@ -261,23 +261,23 @@ Public Class frmITSched
                         iDiff = DateDiff(DateInterval.Day, dbJob, dLastUpdate)
 
                         If iDiff > 0 Then
-                            sa = sa & sGreen & sCRLF & sBold & Str(rs.Fields("SYSID").Value)
+                            sBoxText = sBoxText & sGreen & sCRLF & sBold & Str(rs.Fields("SYSID").Value)
                         End If
 
                         If iDiff = 0 Then
-                            sa = sa & sTeal & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value)
+                            sBoxText = sBoxText & sTeal & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value)
                         End If
 
                         If iDiff < 0 Then
-                            sa = sa & sOrange & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value)
+                            sBoxText = sBoxText & sOrange & sCRLF & sUnBold & Str(rs.Fields("SYSID").Value)
                         End If
                     End If
 
                     rs.MoveNext()
                 Next
                 ' An empty day gets no text at all, rather than "0 Job(s)".
-                If lCount = 0 Then sa = ""
-                ITSched.SetBoxText(i, sa)
+                If lCount = 0 Then sBoxText = ""
+                ITSched.SetBoxText(i, sBoxText)
                 ' rs is reused on every pass, so it has to be closed before the next Open.
                 rs.Close()
             Next i
