@@ -27,7 +27,7 @@ Module agTranslate
             End Select
         Next
 
-        URLEncode = CStr(result)
+        URLEncode = result
 
     End Function
 
