@@ -665,7 +665,7 @@ Public Class frmSuppStockImp
         Dim rsColours As New ADODB.Recordset
         Dim sSQL As String
         sSQL = "SELECT * FROM s3COLOURS where cNAME='NOT REQUIRED'"
-        rsColours.Open(sSQL, myDad.myConnection, 1, -1)
+        rsColours.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
 
             If rsColours.RecordCount > 0 Then
@@ -709,7 +709,7 @@ Public Class frmSuppStockImp
         Dim rsRange As New ADODB.Recordset
         Dim sSQL As String
         sSQL = "SELECT * FROM s3RANGES where rRANGENAME='" & Replace(CStr(myRow.Cells(23).Value), "'", "''") & "'"
-        rsRange.Open(sSQL, myDad.myConnection, 1, -1)
+        rsRange.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
         If rsRange.RecordCount > 0 Then
             rsRange.MoveFirst()
@@ -931,7 +931,7 @@ Public Class frmSuppStockImp
             If ceSupplier.Checked = True Then sSQL = GetSQL(" (s3SUPPLIERS.sCOMPANYNAME = '" & s3GBCode.CheckString(cbSupplier.Text) & "') ")
             If ceProdType.Checked = True And ceSupplier.Checked = True Then sSQL = GetSQL(" (s3STOCKTYPES.sTYPECODE = '" & beProdType.Text.Replace("'", "''") & "') AND (s3SUPPLIERS.sCOMPANYNAME = '" & s3GBCode.CheckString(cbSupplier.Text) & "') ")
             myDad.myConnection.CommandTimeout = 0
-            rsij.Open(sSQL, myDad.myConnection, 1, -1)
+            rsij.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             myDad.myConnection.CommandTimeout = 30
 
