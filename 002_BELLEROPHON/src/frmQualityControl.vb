@@ -44,7 +44,7 @@ Public Class frmQualityControl
         Dim rsTemp As New ADODB.Recordset, sSQL As String
         sSQL = "select SYSID,REASON from s3MISSREASON "
         rsTemp.ActiveConnection = myDad.myConnection
-        rsTemp.Open(sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If rsTemp.RecordCount > 0 Then
             rsTemp.MoveFirst()
             Do While rsTemp.EOF = False
@@ -193,7 +193,7 @@ Public Class frmQualityControl
                 Dim rsReason As New ADODB.Recordset, sReasonSQL As String
                 sReasonSQL = "select SYSID, REASON from s3MISSREASON ORDER BY REASON ASC"
                 rsReason.ActiveConnection = myDad.myConnection
-                rsReason.Open(sReasonSQL, myDad.myConnection, 1, -1)
+                rsReason.Open(sReasonSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 If rsReason.RecordCount > 0 Then
                     rsReason.MoveFirst()
                     Do While rsReason.EOF = False
@@ -851,7 +851,7 @@ Public Class frmQualityControl
         Try
             Dim SQL As String = "SELECT DISTINCT ORDERID from s3ORDERBATCH where BATCHNO=" & NumericLiteral(myBatch)
             Dim rsTemp As New ADODB.Recordset
-            rsTemp.Open(SQL, myDad.myConnection, 1, -1)
+            rsTemp.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If rsTemp.RecordCount > 0 Then
                 rsTemp.MoveFirst()
                 Do While rsTemp.EOF = False
