@@ -96,7 +96,7 @@ Partial Public Class frmPOManagement
 
             ' Cursor type 1 (keyset) is needed for RecordCount to hold the number of rows. A
             ' forward-only cursor reports -1 and the loop would not run.
-            myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+            myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             myCount = myRecordset.RecordCount
 
             myListView.Items.Clear()
@@ -151,7 +151,7 @@ Partial Public Class frmPOManagement
                     "GROUP BY AUTHUSERS.FORENAME, AUTHUSERS.SURNAME, s3PURCHASINGAUTH.pUSERID, " & _
                     "s3PURCHASINGPOWER.CREDITLIMIT, s3PURCHASINGPOWER.ANNUALSPEND, " & _
                     "s3STAFFDEPARTMENTS.DEPARTMENT"
-            myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+            myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             lviewAuthList.Items.Clear()
             If myRecordset.RecordCount > 0 Then
                 myRecordset.MoveFirst()
@@ -186,7 +186,7 @@ Partial Public Class frmPOManagement
             myQuery = "SELECT s3PURCHASINGAUTH.pUSERID, s3PURCHASINGPOWER.CREDITLIMIT, s3PURCHASINGPOWER.ANNUALSPEND, s3STAFF.FORENAME, s3STAFF.SURNAME, s3PURCHASINGAUTH.SYSID, s3PURCHASINGAUTH.pPOWERID " & _
                         "FROM s3PURCHASINGPOWER LEFT OUTER JOIN s3STAFF ON s3PURCHASINGPOWER.STAFFID = s3STAFF.STAFFID RIGHT OUTER JOIN s3PURCHASINGAUTH " & _
                         "ON s3PURCHASINGPOWER.SYSID = s3PURCHASINGAUTH.pPOWERID WHERE s3PURCHASINGAUTH.pUSERID = " & lviewAuthList.SelectedItems(0).SubItems(4).Text
-            myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+            myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             lviewAuthUserList.Items.Clear()
             If myRecordset.RecordCount > 0 Then
                 myRecordset.MoveFirst()
@@ -349,7 +349,7 @@ Partial Public Class frmPOManagement
             myQuery &= "WHERE (pAUTH = 'Y') AND (pORDEREDBY = " & lblUSERID.Text & ") AND (pDATE >= '" & Format(myPeriodOneStartDate, "MM/dd/yyyy") & "') OR "
             myQuery &= "(pAUTH = 'Y') AND (pAUTHBY = " & lblUSERID.Text & ") AND (pDATE >= '" & Format(myPeriodOneStartDate, "MM/dd/yyyy") & "')"
 
-            myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+            myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             myCurrentSpend = 0
             ' ISNULL makes the sum 0 rather than NULL when no orders match, so this assignment
             ' never meets DBNull.
@@ -368,7 +368,7 @@ Partial Public Class frmPOManagement
             myQuery &= " OR pAUTH='Y' AND pAUTHBY =" & lblUSERID.Text
             myQuery &= " AND pDATE>='" & Format(myPeriodStartDate, "MM/dd/yyyy") & "'"
             myQuery &= " AND pDATE<='" & Format(myPeriodEndDate, "MM/dd/yyyy") & "'"
-            myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+            myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             myPeriodSpend = 0
             If myRecordset.RecordCount > 0 Then myPeriodSpend = myRecordset.Fields("TOTAL").Value
             myRecordset.Close()
@@ -432,7 +432,7 @@ Partial Public Class frmPOManagement
         ' Dropping the time of day keeps a date equal to pPERIODEND inside the period.
         Dim myDate As Date = Now.Date
         Dim myQuery As String = "SELECT * FROM s3ACCOUNTPERIODS"
-        myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+        myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRecordset.RecordCount > 0 Then
             ' Rows with no pPERIODSTART are skipped, and if periods overlap the last matching row
             ' wins. If no row matches, myCurrentPeriod stays 0 and the period dates keep their
@@ -484,7 +484,7 @@ Partial Public Class frmPOManagement
         Dim myCount As Long
         Dim I As Integer
         myQuery = "SELECT s3STAFF.SYSID,FORENAME,SURNAME,USERID,STAFFID,s3STAFFDEPARTMENTS.DEPARTMENT FROM s3STAFF LEFT OUTER JOIN s3STAFFDEPARTMENTS ON s3STAFF.DEPARTMENT = s3STAFFDEPARTMENTS.SYSID WHERE USERID<>0 ORDER BY FORENAME ASC,SURNAME ASC"
-        myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+        myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         myRecordset.MoveFirst()
         myCount = myRecordset.RecordCount
         myCombo.Items.Clear()
@@ -553,7 +553,7 @@ Partial Public Class frmPOManagement
         myQuery = "SELECT STAFF.USERid AS USERID FROM s3PURCHASINGPOWER PURCH "
         myQuery &= "LEFT OUTER JOIN s3STAFF STAFF ON PURCH.STAFFID = STAFF.STAFFID "
         myQuery &= "WHERE USERID=" & lblUSERID.Text
-        myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+        myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRecordset.RecordCount > 0 Then
             cMsgBoxOK("Ok", "The staff name you are trying to Save already exists and cannot be added.", "Error", False, False)
             Exit Sub
@@ -707,7 +707,7 @@ Partial Public Class frmPOManagement
         Dim myRecordset As New ADODB.Recordset
         DoCheck = False
         myQuery = "SELECT * FROM " & myTable & " WHERE " & myField & "=" & myValue
-        myRecordset.Open(myQuery, myDad.myConnection, 1, -1)
+        myRecordset.Open(myQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRecordset.RecordCount > 0 Then DoCheck = True
         myRecordset.Close()
     End Function
