@@ -139,7 +139,7 @@ Public Class frmSysAlerts
             mySelect = mySelect & "WHERE s3USERMESSAGES.SENTTO = " & myDad.UserId.ToString & myUsers
             mySelect = mySelect & " ORDER BY [Sent Date], [Sent Time]"
 
-            myRs.Open(mySelect, myDad.myConnection, 1, -1, -1)
+            myRs.Open(mySelect, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, -1)
             Try
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
