@@ -679,10 +679,10 @@ Public Class frmDispAddRoute
     End Sub
 
     Private Sub txtWayPointDist_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWayPointDist.KeyPress
-        ' 8 is backspace. Only digits and backspace get through, and MaxLength 3 caps the radius
+        ' Only digits and backspace get through, and MaxLength 3 caps the radius
         ' at 999 kilometres.
         If Not Char.IsNumber(e.KeyChar) Then
-            If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) <> Keys.Back Then
                 e.Handled = True
             End If
         End If
@@ -690,8 +690,8 @@ Public Class frmDispAddRoute
 
     Private Sub txtWayCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWayCode.KeyPress
         If Not Char.IsLetterOrDigit(e.KeyChar) Then
-            ' Post codes may hold letters, digits and spaces; 8 is backspace and 32 is space.
-            If Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 32 Then
+            ' Post codes may hold letters, digits and spaces.
+            If Asc(e.KeyChar) <> Keys.Back And Asc(e.KeyChar) <> Keys.Space Then
                 e.Handled = True
             End If
         End If
@@ -700,7 +700,7 @@ Public Class frmDispAddRoute
     Private Sub txtWayRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWayRef.KeyPress
         If Not Char.IsLetterOrDigit(e.KeyChar) Then
             ' Grid refs accept letters and digits only, with no spaces.
-            If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) <> Keys.Back Then
                 e.Handled = True
             End If
         End If
@@ -711,7 +711,7 @@ Public Class frmDispAddRoute
     ''' </summary>
     Private Sub txtRouteUnits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRouteUnits.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
-            If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) <> Keys.Back Then
                 e.Handled = True
             End If
         End If
