@@ -201,7 +201,7 @@ Public Class frmSQLTool
                         readText = myReader.ReadLine
                         ' Every line read gets CRLF appended. Nothing is appended once ReadLine
                         ' returns Nothing.
-                        If readText IsNot Nothing Then Me.meSQL.Text = Me.meSQL.Text & readText & Chr(13) & Chr(10)
+                        If readText IsNot Nothing Then Me.meSQL.Text = Me.meSQL.Text & readText & vbCrLf
                     Loop While readText IsNot Nothing
                     myReader.Close()
                 End Using
