@@ -237,7 +237,7 @@ Public Class frmSysAlerts
     Private Sub ShowMsg()
         txtMsg.Text = ""
         txtMsg.Text = "Message From: " & SchedAlerts.SelectedAppointments(0).Subject
-        txtMsg.Text = txtMsg.Text & Chr(13) & Chr(10)
+        txtMsg.Text = txtMsg.Text & vbCrLf
         txtMsg.Text = txtMsg.Text & SchedAlerts.SelectedAppointments(0).Description
 
     End Sub
