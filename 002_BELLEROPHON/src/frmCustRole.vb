@@ -546,16 +546,13 @@ Public Class frmCustRole
     Public Function GetDataField(ByVal myTable As String, ByVal myField As String, ByVal myWhere As String) As String
         ' Gets data field and returns data based on select criteria
         Dim strSQL As String = ""
-        Dim strData As String = ""
 
         strSQL = "SELECT TOP 1 " & myField & " FROM " & myTable & " WHERE " & myWhere
 
         myExec.CommandText = strSQL
         myExec.Connection = myDad.myOleConnection
 
-        strData = CStr(myExec.ExecuteScalar)
-
-        Return strData
+        Return CStr(myExec.ExecuteScalar)
 
     End Function
     Private Sub bttnRemoveRole_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttnRemoveRole.Click
