@@ -1202,9 +1202,7 @@ Public Class frmHROverBrad
     ''' range throws OverflowException.
     ''' </summary>
     Public Function CalcBradfordFactor(ByVal myOccNo As Int32, ByVal myTotalDayNo As Int32) As Int32
-        Dim retVal As Int32
-        retVal = (myOccNo ^ 2) * (myTotalDayNo)
-        Return retVal
+        Return (myOccNo ^ 2) * (myTotalDayNo)
     End Function
 
 #Region "Get Data Values"
