@@ -893,9 +893,7 @@ Public Class frmQualityControl
     End Function
 
     Private Function GetStockColourID(ByVal myStockID As String, ByVal myColourID As String) As Long
-        Dim sID As Long = 0
-        sID = s3GBCode.GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & NumericLiteral(myStockID) & " AND sCOLOURID=" & NumericLiteral(myColourID), myDad)
-        Return sID
+        Return s3GBCode.GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & NumericLiteral(myStockID) & " AND sCOLOURID=" & NumericLiteral(myColourID), myDad)
     End Function
 
     ''' <summary>
@@ -911,9 +909,7 @@ Public Class frmQualityControl
     End Function
 
     Private Function GetColourLevelID(ByVal myStockID As String, ByVal myColourID As String) As Long
-        Dim sID As Long = 0
-        sID = s3GBCode.GetID("SYSID", "s3STOCKLEVELS", "sSTOCKID=" & NumericLiteral(myStockID) & " AND sCOLOURID=" & NumericLiteral(myColourID), myDad)
-        Return sID
+        Return s3GBCode.GetID("SYSID", "s3STOCKLEVELS", "sSTOCKID=" & NumericLiteral(myStockID) & " AND sCOLOURID=" & NumericLiteral(myColourID), myDad)
     End Function
 
     Private Sub btnSetStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetStatus.Click
