@@ -828,9 +828,7 @@ Public Class frmSuppStockImp
     End Function
 
     Private Function CheckExists(ByVal sCode As String) As Long                ' CHECKS STOCK RECORD EXISTS CODE BY CODE
-        Dim iExists As Long = 0
-        iExists = s3GBCode.GetID("sSTOCKID", "s3STOCKDESCRIPTION", "sOURCODE='" & sCode & "'", myDad)
-        Return iExists
+        Return s3GBCode.GetID("sSTOCKID", "s3STOCKDESCRIPTION", "sOURCODE='" & sCode & "'", myDad)
     End Function
 
     Private Function GetSYSIDfromTEXT(ByVal sTableName As String, ByVal sFieldName As String, ByVal sFieldText As String) As Long
