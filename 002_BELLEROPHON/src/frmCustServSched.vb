@@ -156,7 +156,7 @@ Public Class frmCustServSched
         ' 28 days moves one whole grid of four weeks, while the week buttons move 7 days.
         lDays = 28
 
-        dateRef = CType(CustServSched.dStartDate, DateTime)
+        dateRef = CustServSched.dStartDate
         CustServSched.ChangeDate(dateRef.AddDays(-lDays))
 
         PopSched()
@@ -169,7 +169,7 @@ Public Class frmCustServSched
         Dim lDays As Integer
 
         lDays = 7
-        dateRef = CType(CustServSched.dStartDate, DateTime)
+        dateRef = CustServSched.dStartDate
         CustServSched.ChangeDate(dateRef.AddDays(-lDays))
 
         PopSched()
@@ -181,7 +181,7 @@ Public Class frmCustServSched
         Dim lDays As Integer
 
         lDays = 7
-        dateRef = CType(CustServSched.dStartDate, DateTime)
+        dateRef = CustServSched.dStartDate
         CustServSched.ChangeDate(dateRef.AddDays(lDays))
 
         PopSched()
@@ -192,7 +192,7 @@ Public Class frmCustServSched
         Dim dateRef As DateTime
         Dim lDays As Integer
         lDays = 28
-        dateRef = CType(CustServSched.dStartDate, DateTime)
+        dateRef = CustServSched.dStartDate
         CustServSched.ChangeDate(dateRef.AddDays(lDays))
 
         PopSched()
@@ -244,7 +244,7 @@ Public Class frmCustServSched
 
             strRTFDoc = strRTFdef & strRTFColor & strRTFFont & strRTFAlign
 
-            dateRef = CType(CustServSched.dStartDate, Date)
+            dateRef = CustServSched.dStartDate
 
             ' Slot 1 is dStartDate and slot 28 is dStartDate plus 27 days. The SQL date is written
             ' as MM/dd/yyyy.
