@@ -275,11 +275,11 @@ Public Class frmDispTypes
 
         ' ButtonEdit derives from TextEdit. A blank search exits before the results panel is
         ' shown.
-        If Trim(CType(txtProdCode, DevExpress.XtraEditors.TextEdit).Text) = "" Then Exit Sub
+        If Trim(txtProdCode.Text) = "" Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
 
-        sSearch = CType(txtProdCode, DevExpress.XtraEditors.TextEdit).Text
+        sSearch = txtProdCode.Text
         sWHERE = ""
 
         If chkUseFuzzy.Checked = False Then
