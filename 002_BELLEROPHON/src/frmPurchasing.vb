@@ -121,12 +121,12 @@ Public Class frmPurchasing
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim s As String
         Try
-            s = CType(sender, Object).text
+            s = sender.text
         Catch
             s = "Help"
         End Try
         If s = "" Then s = "Help"
-        ShowHelp(Me.Name, CType(sender, Object).Name, myDad, s, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, s, Nothing)
     End Sub
     ''' <summary>
     ''' Hooks hover help on every descendant control, depth first. This runs once on Load, so tabs
