@@ -338,7 +338,7 @@ Public Class frmCustServSched
                         ' This is the number shown in brackets: the days from today to the job
                         ' date, plus one, floored at 0. For example, a job due in 2 days gives 3,
                         ' due today gives 1, and due yesterday or earlier gives 0.
-                        iDayDif = DateDiff(DateInterval.Day, CDate(Today()), thisDate)
+                        iDayDif = DateDiff(DateInterval.Day, Today(), thisDate)
 
                         iDayDif = iDayDif + 1
 
