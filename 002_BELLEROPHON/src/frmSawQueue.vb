@@ -339,34 +339,34 @@ Public Class frmSawQueue
         g.PageScale = 1
 
         ' The hidden labels lFont and lFont2 exist only to carry the fonts set in the designer.
-        Dim drinkFont As New Font(Me.lFont.Font, FontStyle.Regular)
-        Dim drinkFont2 As New Font(Me.lFont2.Font, FontStyle.Bold)
-        Dim drinkFontBOLD As New Font(Me.lFont.Font, FontStyle.Bold)
+        Dim labelFont As New Font(Me.lFont.Font, FontStyle.Regular)
+        Dim headingFont As New Font(Me.lFont2.Font, FontStyle.Bold)
+        Dim labelFontBold As New Font(Me.lFont.Font, FontStyle.Bold)
         Barcode1.RefreshPrinterDPI()
         Dim myBar As System.Drawing.Imaging.Metafile = Barcode1.Picture
         ' The barcode image is placed 10 mm from the left edge and 40 mm down the page.
         g.DrawImage(myBar, 10, 40)
-        Dim intlate As Int16 = 4
-        g.DrawString(Me.lproductCode & "   X " & Me.myQTY, drinkFont2, Brushes.Black, 2, 3)
-        g.DrawString(myBarcode, drinkFontBOLD, Brushes.Black, 2, 10)
-        g.DrawString(myMaterial, drinkFontBOLD, Brushes.Black, 2, 10 + (intlate * 1))
-        g.DrawString(Me.lCodeColour, drinkFontBOLD, Brushes.Black, 2, 10 + (intlate * 2))
-        g.DrawString("X: " & myX, drinkFont, Brushes.Black, 2, 10 + (intlate * 3))
-        g.DrawString("Y: " & myY, drinkFont, Brushes.Black, 17, 10 + (intlate * 3))
-        g.DrawString("Z: " & myZ, drinkFont, Brushes.Black, 32, 10 + (intlate * 3))
-        g.DrawString("Handing: " & myHanding, drinkFont, Brushes.Black, 2, 10 + (intlate * 4))
+        Dim lineSpacing As Int16 = 4
+        g.DrawString(Me.lproductCode & "   X " & Me.myQTY, headingFont, Brushes.Black, 2, 3)
+        g.DrawString(myBarcode, labelFontBold, Brushes.Black, 2, 10)
+        g.DrawString(myMaterial, labelFontBold, Brushes.Black, 2, 10 + (lineSpacing * 1))
+        g.DrawString(Me.lCodeColour, labelFontBold, Brushes.Black, 2, 10 + (lineSpacing * 2))
+        g.DrawString("X: " & myX, labelFont, Brushes.Black, 2, 10 + (lineSpacing * 3))
+        g.DrawString("Y: " & myY, labelFont, Brushes.Black, 17, 10 + (lineSpacing * 3))
+        g.DrawString("Z: " & myZ, labelFont, Brushes.Black, 32, 10 + (lineSpacing * 3))
+        g.DrawString("Handing: " & myHanding, labelFont, Brushes.Black, 2, 10 + (lineSpacing * 4))
         If mysEDGE1 <> "" Then
-            g.DrawString("Edge: " & mysEDGE1, drinkFont, Brushes.Black, 2, 10 + (intlate * 5))
+            g.DrawString("Edge: " & mysEDGE1, labelFont, Brushes.Black, 2, 10 + (lineSpacing * 5))
         End If
         If mysGroove <> "" Then
-            g.DrawString("Groove: " & mysGroove & " d:" & mysGrooveSize, drinkFont, Brushes.Black, 2, 10 + (intlate * 6))
+            g.DrawString("Groove: " & mysGroove & " d:" & mysGrooveSize, labelFont, Brushes.Black, 2, 10 + (lineSpacing * 6))
         End If
         If myRouting <> "" Then
-            g.DrawString("Routing: " & myRouting, drinkFont, Brushes.Black, 2, 10 + (intlate * 7))
+            g.DrawString("Routing: " & myRouting, labelFont, Brushes.Black, 2, 10 + (lineSpacing * 7))
         End If
-        drinkFont.Dispose()
-        drinkFont2.Dispose()
-        drinkFontBOLD.Dispose()
+        labelFont.Dispose()
+        headingFont.Dispose()
+        labelFontBold.Dispose()
     End Sub
 
     ''' <summary>
@@ -416,14 +416,14 @@ Public Class frmSawQueue
     ''' Controls without a Text property, or with empty text, fall back to the title "Help".
     ''' </summary>
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim wit As String
+        Dim helpTitle As String
         Try
-            wit = sender.text
+            helpTitle = sender.text
         Catch
-            wit = "Help"
+            helpTitle = "Help"
         End Try
-        If wit = "" Then wit = "Help"
-        ShowHelp(Me.Name, sender.Name, mydad, wit, Nothing)
+        If helpTitle = "" Then helpTitle = "Help"
+        ShowHelp(Me.Name, sender.Name, mydad, helpTitle, Nothing)
     End Sub
 
     ''' <summary>
