@@ -724,9 +724,9 @@ Public Class frmSalesAnalysis
         Dim mySQL As String
         Dim myRS As New Recordset
         Dim ii As Integer
-        Dim rudate As Date
+        Dim todayDate As Date
         ' Dropping the time of day keeps today inside a period that ends today.
-        rudate = Now.Date
+        todayDate = Now.Date
         mySQL = "SELECT * FROM s3ACCOUNTPERIODS"
         ' A keyset cursor is needed for RecordCount; a forward-only cursor reports -1 and neither
         ' loop would run.
@@ -734,7 +734,7 @@ Public Class frmSalesAnalysis
         If myRS.RecordCount > 0 Then
             For ii = 1 To myRS.RecordCount
                 If Not IsDBNull(myRS.Fields("pPERIODSTART").Value) Then
-                    If rudate >= myRS.Fields("pPERIODSTART").Value And rudate <= myRS.Fields("pPERIODEND").Value Then
+                    If todayDate >= myRS.Fields("pPERIODSTART").Value And todayDate <= myRS.Fields("pPERIODEND").Value Then
                         myCurrentPeriod = myRS.Fields("pPERIODNO").Value
                         myPeriodStartDate = myRS.Fields("pPERIODSTART").Value()
                         myPeriodEndDate = myRS.Fields("pPERIODEND").Value()
