@@ -1063,10 +1063,10 @@ Public Class frmCustRole
             Dim strArea = GetDataField("agCUSTSTAFFDEFAULT", "sAREA", "STAFFID=" & rwChildRow(0).ToString & " AND iCustType=" & iCust.ToString & " AND iRoleID=" & getID("agJobRoles", "sJobRole", s3GBCode.FixNull(rwParentRow("Job Role")), "sysJobRoles").ToString)
             ' A Nothing result leaves the area check states as they were.
             If Not (strArea Is Nothing) Then
-                Dim e1 As DevExpress.XtraEditors.BaseCheckedListBoxControl.CheckedIndexCollection
-                e1 = chklstArea.CheckedIndices
-                Do While e1.Count > 0
-                    chklstArea.Items(e1(0)).CheckState = CheckState.Unchecked
+                Dim checkedAreas As DevExpress.XtraEditors.BaseCheckedListBoxControl.CheckedIndexCollection
+                checkedAreas = chklstArea.CheckedIndices
+                Do While checkedAreas.Count > 0
+                    chklstArea.Items(checkedAreas(0)).CheckState = CheckState.Unchecked
                 Loop
                 ' The separator must match the ", " that InsertRoleInfo joins with. Codes not in
                 ' chklstArea are skipped. For example, "AB, B, CF" checks those three items.
