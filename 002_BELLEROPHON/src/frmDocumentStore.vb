@@ -194,8 +194,8 @@ Public Class frmDocumentStore
             Else
                 ' The column is named after the category itself (for example "Customer") and holds
                 ' the name or description looked up below.
-                Dim c8 As New DataColumn(docCategory)
-                myDataSet.Columns.Add(c8)
+                Dim categoryColumn As New DataColumn(docCategory)
+                myDataSet.Columns.Add(categoryColumn)
             End If
             Dim myWorkCol1 As New DataColumn("Document Ref Num")
 
