@@ -41,11 +41,11 @@ Partial Public Class MyClock
 
     Private Sub clock_Paint(ByVal sender As System.Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) Handles clock.Paint
-        Dim temp As Integer = 1
+        Dim minuteMark As Integer = 1
         ' Six degrees per step. 0 to 60 in steps of 5 gives 13 passes, and 0 and 60 both land on
         ' 12.
-        For temp = 0 To 60 Step 5
-            markers.setAngle(6 * temp, center)
+        For minuteMark = 0 To 60 Step 5
+            markers.setAngle(6 * minuteMark, center)
             markers.draw2(e.Graphics)
         Next
 
