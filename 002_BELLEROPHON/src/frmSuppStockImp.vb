@@ -886,7 +886,7 @@ Public Class frmSuppStockImp
         Dim iStartCol As Short
 
         Dim sFileName, sFilePtr As String
-        Dim rsij As ADODB.Recordset
+        Dim rsStock As ADODB.Recordset
         Dim iRowCount As Integer = 1
         Dim bErrors As Boolean = False
         Dim bCheck As Boolean = False                'CHECKING BOOLEAN
@@ -916,7 +916,7 @@ Public Class frmSuppStockImp
             sSQL = ""
             bErrors = False
 
-            rsij = New ADODB.Recordset
+            rsStock = New ADODB.Recordset
             iRowCount = 1
             iCount = 1
 
@@ -929,11 +929,11 @@ Public Class frmSuppStockImp
             If ceSupplier.Checked = True Then sSQL = GetSQL(" (s3SUPPLIERS.sCOMPANYNAME = '" & s3GBCode.CheckString(cbSupplier.Text) & "') ")
             If ceProdType.Checked = True And ceSupplier.Checked = True Then sSQL = GetSQL(" (s3STOCKTYPES.sTYPECODE = '" & beProdType.Text.Replace("'", "''") & "') AND (s3SUPPLIERS.sCOMPANYNAME = '" & s3GBCode.CheckString(cbSupplier.Text) & "') ")
             myDad.myConnection.CommandTimeout = 0
-            rsij.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+            rsStock.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             myDad.myConnection.CommandTimeout = 30
 
-            If rsij.RecordCount > 0 Then
+            If rsStock.RecordCount > 0 Then
                 Try
                     FileSystem.FileOpen(1, sFilePtr, OpenMode.Output) 'OPEN CHOSEN SAVE FILE PATH AND FILENAME
 
@@ -944,12 +944,12 @@ Public Class frmSuppStockImp
                 If bErrors = False Then
                     'add each row to a csv file
                     Try
-                        pb1.Properties.Maximum = rsij.RecordCount               ' SET PROGRESSBAR MAX VALUE TO NUMBER OF RECORDS
+                        pb1.Properties.Maximum = rsStock.RecordCount               ' SET PROGRESSBAR MAX VALUE TO NUMBER OF RECORDS
                         pb1.Properties.Minimum = 0                                          ' SET PROGRESSBAR MIN VALUE
                         pb1.Position = pb1.Properties.Minimum                                 ' NOW SET PROGRESSBAR TO MIN VALUE
                         pb1.Properties.Step = 1              ' SETS EACH TIME PERFORMSTEP RUNS (TIME FOR EACH ROW)
 
-                        rsij.MoveFirst()
+                        rsStock.MoveFirst()
 
                         sHdrStr += "Code,"
                         sHdrStr += "ShortDesc,"
@@ -981,13 +981,13 @@ Public Class frmSuppStockImp
                         sHdrStr += "PublishDate,"
 
                         PrintLine(1, sHdrStr)
-                        Do Until rsij.EOF 'loop until end of recordset
-                            sCode = rsij.Fields("sOURCODE").Value
-                            sDesc = rsij.Fields("sSHORTDESC").Value
-                            slDesc = rsij.Fields("sDESCRIPTION").Value
-                            sSuppName = s3GBCode.FixNull(rsij.Fields("sCOMPANYNAME").Value)
-                            supCode = s3GBCode.FixNull(rsij.Fields("sSUPPCODE").Value)
-                            spDesc = s3GBCode.FixNull(rsij.Fields("sSUPPDESC").Value)
+                        Do Until rsStock.EOF 'loop until end of recordset
+                            sCode = rsStock.Fields("sOURCODE").Value
+                            sDesc = rsStock.Fields("sSHORTDESC").Value
+                            slDesc = rsStock.Fields("sDESCRIPTION").Value
+                            sSuppName = s3GBCode.FixNull(rsStock.Fields("sCOMPANYNAME").Value)
+                            supCode = s3GBCode.FixNull(rsStock.Fields("sSUPPCODE").Value)
+                            spDesc = s3GBCode.FixNull(rsStock.Fields("sSUPPDESC").Value)
 
                             If sCode.Contains(",") = True Then sCode = sCode.Replace(",", " ")
                             If sDesc.Contains(",") = True Then sDesc = sDesc.Replace(",", " ")
@@ -1006,35 +1006,35 @@ Public Class frmSuppStockImp
                             sOutStr += sCode & ","
                             sOutStr += sDesc & ","
                             sOutStr += slDesc & ","
-                            sOutStr += rsij.Fields("sTYPECODE").Value.ToString & ","
-                            sOutStr += rsij.Fields("sPUBLISH").Value.ToString & ","
-                            sOutStr += rsij.Fields("sMADEIN").Value.ToString & ","
-                            sOutStr += rsij.Fields("sTAGGED").Value.ToString & ","
-                            sOutStr += rsij.Fields("sINGUIDE").Value.ToString & ","
-                            sOutStr = sOutStr + rsij.Fields("sKBBTYPECODE").Value + ","
-                            sOutStr += Format(s3GBCode.FixNullDbl(rsij.Fields("sLISTPRICE").Value), "0.00").ToString & ","
-                            sOutStr += Format(s3GBCode.FixNullDbl(rsij.Fields("sRETAILCOST").Value), "0.00").ToString & ","
-                            sOutStr += Format(s3GBCode.FixNullDbl(rsij.Fields("sCOMMCOST").Value), "0.00").ToString & ","
+                            sOutStr += rsStock.Fields("sTYPECODE").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sPUBLISH").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sMADEIN").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sTAGGED").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sINGUIDE").Value.ToString & ","
+                            sOutStr = sOutStr + rsStock.Fields("sKBBTYPECODE").Value + ","
+                            sOutStr += Format(s3GBCode.FixNullDbl(rsStock.Fields("sLISTPRICE").Value), "0.00").ToString & ","
+                            sOutStr += Format(s3GBCode.FixNullDbl(rsStock.Fields("sRETAILCOST").Value), "0.00").ToString & ","
+                            sOutStr += Format(s3GBCode.FixNullDbl(rsStock.Fields("sCOMMCOST").Value), "0.00").ToString & ","
                             sOutStr += sSuppName & ","
-                            sOutStr = sOutStr + rsij.Fields("sCODE").Value + ","
-                            sOutStr += s3GBCode.FixNullBool(rsij.Fields("sDEFAULT").Value).ToString & ","
+                            sOutStr = sOutStr + rsStock.Fields("sCODE").Value + ","
+                            sOutStr += s3GBCode.FixNullBool(rsStock.Fields("sDEFAULT").Value).ToString & ","
                             sOutStr += supCode & ","
                             sOutStr += spDesc & ","
-                            sOutStr += rsij.Fields("sMINORDQTY").Value.ToString & ","
-                            sOutStr += rsij.Fields("sPACKSIZE").Value.ToString & ","
-                            sOutStr += rsij.Fields("sREQQTY").Value.ToString & ","
-                            sOutStr += rsij.Fields("sLEADTIME").Value.ToString & ","
-                            sOutStr += rsij.Fields("sMAX").Value.ToString & ","
-                            sOutStr += rsij.Fields("sMIN").Value.ToString & ","
-                            sOutStr += rsij.Fields("rRANGENAME").Value.ToString & ","
-                            sOutStr += rsij.Fields("bEXP").Value.ToString & ","
-                            sOutStr += rsij.Fields("sEXPIRYDATE").Value.ToString & ","
-                            sOutStr += rsij.Fields("bPUB").Value.ToString & ","
-                            sOutStr += rsij.Fields("sACTIVATEDATE").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sMINORDQTY").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sPACKSIZE").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sREQQTY").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sLEADTIME").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sMAX").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sMIN").Value.ToString & ","
+                            sOutStr += rsStock.Fields("rRANGENAME").Value.ToString & ","
+                            sOutStr += rsStock.Fields("bEXP").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sEXPIRYDATE").Value.ToString & ","
+                            sOutStr += rsStock.Fields("bPUB").Value.ToString & ","
+                            sOutStr += rsStock.Fields("sACTIVATEDATE").Value.ToString & ","
                             PrintLine(1, sOutStr)       ' OUTPUT LINE TO FILE
                             pb1.PerformStep()               ' REFRESH PB1
                             pb1.Update()
-                            rsij.MoveNext()
+                            rsStock.MoveNext()
                             iRowCount = iRowCount + 1
 
                             If iRowCount >= 50000 Then          ' MAKE SURE 50000 LINES IS THE MAXIMUM IN A CSV FILE
@@ -1060,7 +1060,7 @@ Public Class frmSuppStockImp
                             End If
                         Loop
 
-                        s3GBCode.cMsgBoxOK("Ok", rsij.RecordCount.ToString & " records Exported. " & iCount.ToString & " file(s) created.", "Export Complete", False, False)
+                        s3GBCode.cMsgBoxOK("Ok", rsStock.RecordCount.ToString & " records Exported. " & iCount.ToString & " file(s) created.", "Export Complete", False, False)
                     Catch ex As Exception
                         s3GBCode.cMsgBoxOK("Ok", "An Error occurred during the Export. Not all of the information was Exported.", "Export Error", False, False)
                     End Try
@@ -1073,7 +1073,7 @@ Public Class frmSuppStockImp
 
             End If
 
-            rsij.Close()
+            rsStock.Close()
 
             If bErrors = True Then                          ' FILE OPEN PROBLEM
                 s3GBCode.cMsgBoxOK("Ok", "Could not Open the File. It may already be in Use.", "File Error", False, False)
