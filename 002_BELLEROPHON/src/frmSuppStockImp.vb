@@ -893,7 +893,7 @@ Public Class frmSuppStockImp
         Dim mySFD As New SaveFileDialog             ' SAVE FILE DIALOG
         sMsg = ""
         Dim sSQL As String
-        Dim iTel As Int16
+        Dim iChar As Int16
         Dim myBackSlashLoc As Int16 = 0
         Dim iCount As Int16 = 1
         If bCheck = False Then bCheck = CheckExportOpts()
@@ -1047,9 +1047,9 @@ Public Class frmSuppStockImp
                                         Exit For
                                     End If
                                 Next
-                                For iTel = 1 To Len(sFilePtr) Step 1                                  ' NOW SET THE STRING CORRECTLY
-                                    If iTel <> iStartCol Then
-                                        sFileName += Mid(sFilePtr, iTel, 1)                         ' COPY PATH TO NEW FILE NAME
+                                For iChar = 1 To Len(sFilePtr) Step 1                                  ' NOW SET THE STRING CORRECTLY
+                                    If iChar <> iStartCol Then
+                                        sFileName += Mid(sFilePtr, iChar, 1)                         ' COPY PATH TO NEW FILE NAME
                                     Else
                                         sFileName += iCount.ToString & "."                          ' INSERT FILE NUMBER BEFORE EXTENSION
                                     End If
@@ -1109,7 +1109,7 @@ Public Class frmSuppStockImp
         Dim mySFD As New SaveFileDialog             ' SAVE FILE DIALOG
         sMsg = ""                                   ' CLEAR MESSAGE
         Dim sSQL As String
-        Dim iTel As Int16
+        Dim iChar As Int16
         Dim myBackSlashLoc As Int16 = 0
         Dim iCount2 As Int16 = 1
 
@@ -1264,9 +1264,9 @@ Public Class frmSuppStockImp
                                         Exit For
                                     End If
                                 Next
-                                For iTel = 1 To Len(sFilePtr) Step 1                                  ' NOW SET THE STRING CORRECTLY
-                                    If iTel <> iStartCol Then
-                                        sFileName += Mid(sFilePtr, iTel, 1)                         ' COPY PATH TO NEW FILE NAME
+                                For iChar = 1 To Len(sFilePtr) Step 1                                  ' NOW SET THE STRING CORRECTLY
+                                    If iChar <> iStartCol Then
+                                        sFileName += Mid(sFilePtr, iChar, 1)                         ' COPY PATH TO NEW FILE NAME
                                     Else
                                         sFileName += "_" & iCount2.ToString & "."                   ' INSERT FILE NUMBER BEFORE EXTENSION
                                     End If
@@ -1567,10 +1567,10 @@ Public Class frmSuppStockImp
                 Exit For
             End If
         Next
-        Dim iTel As Int16
-        For iTel = 1 To Len(sFilename) Step 1                                  ' NOW SET THE STRING CORRECTLY
-            If iTel <> myBackSlashLoc Then
-                myTextFile += Mid(sFilename, iTel, 1)                         ' COPY PATH TO NEW FILE NAME
+        Dim iChar As Int16
+        For iChar = 1 To Len(sFilename) Step 1                                  ' NOW SET THE STRING CORRECTLY
+            If iChar <> myBackSlashLoc Then
+                myTextFile += Mid(sFilename, iChar, 1)                         ' COPY PATH TO NEW FILE NAME
             Else
                 myTextFile += "1."
             End If
