@@ -451,12 +451,8 @@ Public Class frmAlertPopup
     ''' returns the default DateTime value.
     ''' </summary>
     Private Function CalcDaysToComp(ByVal dateSelected As DateTime, ByVal numberOfDays As Integer) As DateTime
-        Dim returnDate As DateTime
-
-
         Try
-            returnDate = dateSelected.AddDays(numberOfDays)
-            Return returnDate
+            Return dateSelected.AddDays(numberOfDays)
         Catch exp As Exception
             cMsgBoxOK("Ok", "Error Calculating Days to Complete.", "Error", False, False)
         End Try
