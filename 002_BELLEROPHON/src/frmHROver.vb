@@ -209,9 +209,9 @@ Public Class frmHROver
         Dim navPnlTalk As PanelControl
         Dim myStr As String
         Dim pnlRef As Integer
-        Dim navDivOrange As NavBarControl
+        Dim barInFront As NavBarControl
         Dim myBrad As frmHROverBrad
-        Dim navDeptOrange As NavBarControl
+        Dim divisionBar As NavBarControl
         myStr = Mid(navBarTalk.Name, 1, 3)
         If myStr = "div" Then
 
@@ -251,11 +251,11 @@ Public Class frmHROver
             ' Bars in front of the opened department are grown to at least the detail height plus
             ' 20. Division bars are skipped.
             For iBloop = 0 To pnlRef - 1
-                navDivOrange = CType(navPnlTalk.Controls(iBloop), NavBarControl)
+                barInFront = CType(navPnlTalk.Controls(iBloop), NavBarControl)
 
-                If Not Mid(navDivOrange.Name, 1, 3) = "div" Then
-                    If navDivOrange.Height < myBradSize.Height + 20 Then
-                        navDivOrange.Height = myBradSize.Height + 20
+                If Not Mid(barInFront.Name, 1, 3) = "div" Then
+                    If barInFront.Height < myBradSize.Height + 20 Then
+                        barInFront.Height = myBradSize.Height + 20
                     End If
                 End If
 
@@ -263,11 +263,11 @@ Public Class frmHROver
             ' Each department bar was brought to front after its division bar, so the division bar
             ' sits last in the panel's Controls. Its caption supplies the division name for the
             ' department detail.
-            navDeptOrange = CType(navPnlTalk.Controls(navPnlTalk.Controls.Count - 1), NavBarControl)
+            divisionBar = CType(navPnlTalk.Controls(navPnlTalk.Controls.Count - 1), NavBarControl)
             navBarTalk.Size = myBradSize + New Size(0, 30)
             If navBarTalk.Groups(0).ControlContainer.Controls.Count = 0 Then
                 myBrad = New frmHROverBrad
-                myBrad.myDivision = navDeptOrange.Groups(0).Caption
+                myBrad.myDivision = divisionBar.Groups(0).Caption
                 myBrad.myDepartment = navBarTalk.Groups(0).Caption
                 myBrad.myDad = myDad
 
