@@ -510,7 +510,7 @@ Public Class frmCustServManage
             myWhere = ""
             myWhere2 = ""
 
-            lblName.Text = "Individual Overall Details for " & CStr(lviewData.SelectedItems(0).SubItems(1).Text)
+            lblName.Text = "Individual Overall Details for " & lviewData.SelectedItems(0).SubItems(1).Text
 
             'GIVENTO
             mySQL = "SELECT * FROM s3CUSTSERVICE WHERE cGIVENTO=" & CStr(lviewData.SelectedItems(0).Text)
