@@ -558,7 +558,7 @@ Public Class frmCRMFlowChart
                     If cc = 0 Then
                         If childTaskID > 0 Then
                             childFound = True
-                            getChildCoOrd(CInt(childTaskID), True)
+                            getChildCoOrd(childTaskID, True)
                             child1X = childSuccessX
                             child1Y = childSuccessY
                             linePen.Brush = Brushes.Blue
@@ -570,7 +570,7 @@ Public Class frmCRMFlowChart
                     Else
                         If childX > 0 Then
                             childFound = True
-                            getChildCoOrd(CInt(childX), False)
+                            getChildCoOrd(childX, False)
                             child1X = childFailureX
                             child1Y = childFailureY
                             linePen.Brush = Brushes.Red
