@@ -505,13 +505,13 @@ Public Class frmCRMFlowChart
         ' Only the first numFound rows of arTasks hold tasks.
         For recCount2 = 0 To numFound - 1
 
-            Dim taskID, startX, startY, childTaskID, childX As Integer
+            Dim taskID, startX, startY, childTaskID, failureChildID As Integer
             taskID = arTasks(recCount2, 0)
             startX = arTasks(recCount2, 1)
             startY = arTasks(recCount2, 2)
             vertLimit = startY
             childTaskID = arTasks(recCount2, 3)
-            childX = arTasks(recCount2, 4)
+            failureChildID = arTasks(recCount2, 4)
             Dim childFound As Boolean = False
             Dim childLine As String = ""
             Dim leftRight As Integer = 0
@@ -568,9 +568,9 @@ Public Class frmCRMFlowChart
                             childLine = ""
                         End If
                     Else
-                        If childX > 0 Then
+                        If failureChildID > 0 Then
                             childFound = True
-                            getChildCoOrd(childX, False)
+                            getChildCoOrd(failureChildID, False)
                             child1X = childFailureX
                             child1Y = childFailureY
                             linePen.Brush = Brushes.Red
