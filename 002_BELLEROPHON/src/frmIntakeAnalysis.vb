@@ -93,7 +93,7 @@ Public Class frmIntakeAnalysis
     End Function
     Private Sub m_PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDocument.PrintPage
 
-        e.Graphics.DrawImage(DirectCast(Me.m_PrintBitmap, Image), 0, 0)
+        e.Graphics.DrawImage(Me.m_PrintBitmap, 0, 0)
 
         ' The whole capture is drawn at the page origin on a single page, and anything beyond the
         ' page edge is cut off.
@@ -244,8 +244,8 @@ Public Class frmIntakeAnalysis
                 End If
                 rsTemp.Close()
             Else
-                startDateLY = CDate(startDate).AddYears(-1)
-                endDateLY = CDate(endDate).AddYears(-1)
+                startDateLY = startDate.AddYears(-1)
+                endDateLY = endDate.AddYears(-1)
                 bDatesCreated = True
             End If
 
@@ -280,8 +280,8 @@ Public Class frmIntakeAnalysis
                         End If
 
                     Else
-                        startDateLY = CDate(startDate).AddYears(-1)
-                        endDateLY = CDate(endDate).AddYears(-1)
+                        startDateLY = startDate.AddYears(-1)
+                        endDateLY = endDate.AddYears(-1)
                         bDatesCreated = True
 
                     End If
@@ -325,8 +325,8 @@ Public Class frmIntakeAnalysis
                             rsTemp.Close()
                         End If
                     Else
-                        startDateLY = CDate(startDate).AddYears(-1)
-                        endDateLY = CDate(endDate).AddYears(-1)
+                        startDateLY = startDate.AddYears(-1)
+                        endDateLY = endDate.AddYears(-1)
                         bDatesCreated = True
                     End If
                 End If
@@ -948,7 +948,7 @@ Public Class frmIntakeAnalysis
         Dim printDialog1 As New PrintDialog
         Dim frm As New frmImageView
         frm.lTopBar.Text = "Intake Analysis"
-        frm.PictureBox2.Image = DirectCast(Me.m_PrintBitmap, Image)
+        frm.PictureBox2.Image = Me.m_PrintBitmap
         frm.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
         frm.WindowState = FormWindowState.Normal
         m_PrintBitmap = frm.PictureBox2.Image
