@@ -145,7 +145,7 @@ Public Class frmIntakeAnalysis
 
         ' Cursor type 1 is adOpenKeyset, which makes RecordCount available. A forward-only cursor
         ' reports -1, and the loops below would not run.
-        rsTemp.Open(nSQL, myDad.myConnection, 1)
+        rsTemp.Open(nSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
 
         If rsTemp.RecordCount > 0 Then
             For counter = 1 To rsTemp.RecordCount
