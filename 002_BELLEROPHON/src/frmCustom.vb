@@ -131,7 +131,7 @@ BadExit:
             rs.ActiveConnection = myDad.myConnection
 
             'make sure we can update
-            rs.Open(("SELECT TOP 1 * FROM s3USERCUSTOM " & "WHERE USERID=" & myDad.UserId.ToString), myDad.myConnection, 2, 3)
+            rs.Open(("SELECT TOP 1 * FROM s3USERCUSTOM " & "WHERE USERID=" & myDad.UserId.ToString), myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
             'here we stream into it
             rs.MoveFirst()
@@ -420,7 +420,7 @@ BadExit:
         rs.ActiveConnection = myDad.myConnection
 
         'make sure we can update
-        rs.Open("SELECT TOP 1 * FROM s3USERCUSTOM WHERE USERID=72297971", myDad.myConnection, 2, 3)
+        rs.Open("SELECT TOP 1 * FROM s3USERCUSTOM WHERE USERID=72297971", myDad.myConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'here we stream into it
         rs.MoveFirst()
