@@ -510,7 +510,7 @@ Private Structure Edgeinfo
             Cursor.Current = Cursors.WaitCursor
             btnExport.Enabled = False
             myQRY = ""
-            myRs.Open(myQRY, myDad.myConnection, 1, -1)
+            myRs.Open(myQRY, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
                 Try
