@@ -71,7 +71,7 @@ Public Class frmManuSawQueue
 
     ' Keyset cursor (1) so RecordCount is valid for the empty check below.
     Try
-    rsTemp.Open(strSql, myDad.myConnection, 1, -1)
+    rsTemp.Open(strSql, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
     oda = New OleDb.OleDbDataAdapter(strSql, myDad.myOleConnection)
     dwc = New DataTable("saw lists")
