@@ -73,7 +73,7 @@ Public Class frmPDASetup
         myDepts = "SELECT DEPARTMENT FROM s3STAFFDEPARTMENTS ORDER BY DEPARTMENT"
         ' Cursor type 1 (keyset) makes RecordCount return a real count; a forward-only cursor
         ' would report -1 and the list would stay empty.
-        rsDepts.Open(myDepts, myDad.myConnection, 1, -1)
+        rsDepts.Open(myDepts, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         cboxDept.Properties.Items.Clear()
 
@@ -314,7 +314,7 @@ Public Class frmPDASetup
         Dim rs As New ADODB.Recordset
         Dim s As String = ""
         s = "SELECT TOP 1 * FROM agPDAUSERSETTINGS WHERE iUSERID=" + sUserID
-        rs.Open(s, myDad.myConnection, 1, -1)
+        rs.Open(s, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
             ' With no settings row, the checkbox keeps the value from the previously shown user.
             If rs.RecordCount > 0 Then
@@ -796,7 +796,7 @@ Public Class frmPDASetup
         sQuery = "SELECT * FROM agPDASCREENSUSER WHERE iUSERID=" & sUserID
         ' Cursor type 1 (keyset) makes RecordCount return a real count. A forward-only cursor
         ' would report -1 and the copy loop would be skipped.
-        myTest.Open(sQuery, myDad.myConnection, 1, -1)
+        myTest.Open(sQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myTest.RecordCount > 0 Then
             myTest.MoveFirst()
             While myTest.EOF = False
@@ -817,7 +817,7 @@ Public Class frmPDASetup
         myTest.Close()
         'Copy the PDA product type restrictions
         sQuery = "SELECT * FROM agPDASCREENSUSERTYPES WHERE iUSERID=" & sUserID
-        myTest.Open(sQuery, myDad.myConnection, 1, -1)
+        myTest.Open(sQuery, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myTest.RecordCount > 0 Then
             myTest.MoveFirst()
             While myTest.EOF = False
