@@ -40,7 +40,7 @@ Public Class frmUserShortcuts
         SQL &= "((SELECT TOP (1) STATUS FROM s3USERMOVEMENTS AS s3USERMOVEMENTS_3 "
         SQL &= "WHERE(s3USER.SYSID = USERID) ORDER BY sDate DESC, sTime DESC) NOT LIKE 'WEB%') "
         SQL &= "ORDER BY s3STAFF.FORENAME, s3STAFF.SURNAME"
-        rsUsers.Open(SQL, myDad.myConnection, 1, -1)
+        rsUsers.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         rsUsers.Close()
         Dim da As New System.Data.OleDb.OleDbDataAdapter(SQL, myDad.myOleConnection)
         Dim dt As New DataTable("Users")
