@@ -141,7 +141,7 @@ Partial Public Class frmUserShorts
 
             ' Cursor type 1 is a keyset cursor, so RecordCount holds a real count. A forward-only
             ' cursor would report -1.
-            rsData.Open((strSql), myDad.myConnection, 1, -1)
+            rsData.Open((strSql), myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If rsData.RecordCount > 0 Then
                 rsData.MoveFirst()
                 Do While Not rsData.EOF
