@@ -69,7 +69,7 @@ Public Class frmInvoiceAdmin
 
         ' GetDataRow(i) treats the handle as the table row index, so the grid must not be sorted
         ' or filtered here.
-        For i = 0 To CType(myDataSet.Tables("Invoice").Rows.Count - 1, Integer)
+        For i = 0 To myDataSet.Tables("Invoice").Rows.Count - 1
             strJobRoles = ""
             ' Empty entries from the split are skipped, so a null or empty JobRoles1 gives an
             ' empty name list. Example: "3,7" makes two lookups joined with a comma.
