@@ -537,12 +537,12 @@ Public Class frmInvoiceAdmin
         sSQLFilter = "select sysJobRoles as ID, sJobRole as [Job Role] from agjobroles order by sJobRole"
 
         grdViewJobRoles.Columns.Clear()
-        Dim adjr As New OleDb.OleDbDataAdapter(sSQLFilter, myDad.myOleConnection)
-        Dim mpjr As New DataTable("JobRoles")
+        Dim jobRolesAdapter As New OleDb.OleDbDataAdapter(sSQLFilter, myDad.myOleConnection)
+        Dim jobRolesTable As New DataTable("JobRoles")
 
-        adjr.Fill(mpjr)
-        mpjr.Columns.Add(tmpColumn1)
-        grdJobRoles.DataSource = mpjr
+        jobRolesAdapter.Fill(jobRolesTable)
+        jobRolesTable.Columns.Add(tmpColumn1)
+        grdJobRoles.DataSource = jobRolesTable
 
         ' Index 2 is Include here because this SELECT returns only ID and Job Role before it.
         Me.grdViewJobRoles.Columns(2).Caption = "Include"
