@@ -200,15 +200,15 @@ Public Class frmHRMaintCorr
    ByVal e As System.EventArgs) Handles gridviewEvents.Click
 
         Dim myView As DevExpress.XtraGrid.Views.Grid.GridView = CType(sender, DevExpress.XtraGrid.Views.Grid.GridView)
-        Dim blnDivision As DevExpress.XtraGrid.Views.Grid.GridView
+        Dim divisionView As DevExpress.XtraGrid.Views.Grid.GridView
 
         ' The level that was clicked decides what PopEventGrid restores. At the third level the
         ' parent view's focused row is remembered so it can be expanded again after the reload.
         Select Case myView.LevelName
             Case "Department Relation"
-                blnDivision = CType(myView.ParentView, DevExpress.XtraGrid.Views.Grid.GridView)
+                divisionView = CType(myView.ParentView, DevExpress.XtraGrid.Views.Grid.GridView)
                 blnDivisionLevel = True
-                myDivHandle = blnDivision.FocusedRowHandle
+                myDivHandle = divisionView.FocusedRowHandle
             Case "Division Relation"
                 blnDivisionLevel = True
                 myDivHandle = -1
