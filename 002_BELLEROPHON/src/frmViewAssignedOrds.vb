@@ -954,7 +954,7 @@ Public Class frmViewAssignedOrds
     ''' up gives 500, returned as 5.
     ''' </summary>
     Private Function HowFarIsKM(ByVal iStartX As Integer, ByVal iStartY As Integer, ByVal iEndX As Integer, ByVal iEndY As Integer) As Double
-        Dim iBoatLift As Double
+        Dim distance As Double
         Dim A, B As Double
         If (iStartX > iEndX) Then
             A = iStartX - iEndX
@@ -969,10 +969,10 @@ Public Class frmViewAssignedOrds
         A *= A
         B *= B
 
-        iBoatLift = Math.Sqrt(A + B)
-        iBoatLift /= 100
+        distance = Math.Sqrt(A + B)
+        distance /= 100
 
-        Return iBoatLift
+        Return distance
 
     End Function
 
