@@ -915,7 +915,7 @@ Public Class frmViewAssignedOrds
     ''' read fails.
     ''' </summary>
     Private Function WhichRoute(ByVal Eastings As Integer, ByVal Northings As Integer) As Int64
-        Dim iWayPoint, Previous As Double
+        Dim wayPointDistance, Previous As Double
         Dim iReturnVal As Long = 0
         Dim myWAYS As New ADODB.Recordset
         Previous = 9999
@@ -923,13 +923,13 @@ Public Class frmViewAssignedOrds
         Try
             myWAYS.MoveFirst()
             Do While Not myWAYS.EOF
-                iWayPoint = HowFarIsKM(Eastings, Northings, myWAYS.Fields("rWAYREFE").Value, myWAYS.Fields("rWAYREFN").Value)
+                wayPointDistance = HowFarIsKM(Eastings, Northings, myWAYS.Fields("rWAYREFE").Value, myWAYS.Fields("rWAYREFN").Value)
                 ' A waypoint counts only if the order lies within that waypoint's own rWAYDIST.
                 ' Among those, the nearest wins. Previous starts at 9999, so a distance of 9999 or
                 ' more never wins.
-                If iWayPoint <= myWAYS.Fields("rWAYDIST").Value Then
-                    If Previous > iWayPoint Then
-                        Previous = iWayPoint
+                If wayPointDistance <= myWAYS.Fields("rWAYDIST").Value Then
+                    If Previous > wayPointDistance Then
+                        Previous = wayPointDistance
                         iReturnVal = myWAYS.Fields("rROUTEID").Value
                     End If
                 End If
