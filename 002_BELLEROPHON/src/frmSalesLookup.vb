@@ -42,7 +42,7 @@ Public Class frmSalesLookup
     ''' Despite its name, this handles Load, not Activated.
     ''' </summary>
     Private Sub frmBlank_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Skin(CType(Me, Object))
+        Skin(Me)
     End Sub
 
     Private Sub frmSalesLookup_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
