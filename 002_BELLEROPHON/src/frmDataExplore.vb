@@ -25,8 +25,7 @@ Public Class frmDataExplore
 
 
     Private Function ParseTextForSQL(ByVal myText As String) As String
-        Dim retVal As String = ""
-        Return retVal
+        Return ""
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btConvert.Click
