@@ -168,8 +168,7 @@ Public Class frmStockBOM
             treeBom.Columns("SideNumber").Visible = True
         End If
 
-        Dim dtTmp As DataTable = s3GBCode.GetMyPartsDT(sStockID, myDad)
-        grdBOM2.DataSource = dtTmp
+        grdBOM2.DataSource = s3GBCode.GetMyPartsDT(sStockID, myDad)
         If grdViewBOM2.RowCount > 0 Then
             grdViewBOM2.Columns("Check").VisibleIndex = 0
             grdViewBOM2.Columns("SYSID").Visible = False
@@ -564,8 +563,7 @@ Public Class frmStockBOM
         Dim iCount As Integer = 0
         Dim i As Integer
         For i = 0 To grdViewBOM2.RowCount - 1
-            Dim cRow As DataRow = grdViewBOM2.GetDataRow(i)
-            cRow.Item("Check") = True
+            grdViewBOM2.GetDataRow(i).Item("Check") = True
         Next
         ' Unchecking again makes the check item act like a plain menu command on the next click.
         bCHTickAll.Checked = False
@@ -575,8 +573,7 @@ Public Class frmStockBOM
         Dim iCount As Integer = 0
         Dim i As Integer
         For i = 0 To grdViewBOM2.RowCount - 1
-            Dim cRow As DataRow = grdViewBOM2.GetDataRow(i)
-            cRow.Item("Check") = False
+            grdViewBOM2.GetDataRow(i).Item("Check") = False
         Next
         bCHUnTickAll.Checked = False
     End Sub
