@@ -425,8 +425,7 @@ Public Class frmCredit
         'An item must be selected before a credit adjustment can be added to it
         If lvItems.SelectedItems.Count <> 0 Then
             'This will call the check function and if the return value is not true then it will continue
-            Dim myCheck As Boolean = CheckForErrors()
-            If myCheck <> True Then
+            If CheckForErrors() <> True Then
                 Try
 
                     Dim mySelect As String = "", myFrom As String = ""
@@ -581,8 +580,7 @@ Public Class frmCredit
         Me.txtModDate.Text = Me.lvAdjustments.SelectedItems(0).SubItems(6).Text
     End Sub
     Private Sub btnAmend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAmend.Click
-        Dim myCheck As Boolean = CheckForErrors(False)
-        If myCheck <> True Then
+        If CheckForErrors(False) <> True Then
             Try
                 ' Each column is written by its own statement. A failure part-way leaves the
                 ' earlier columns already changed and skips the later ones.
