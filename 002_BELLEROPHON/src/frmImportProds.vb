@@ -100,8 +100,7 @@ Private Structure Edgeinfo
     ''' </summary>
     Private Function CheckExists(ByVal sCode As String) As Boolean
         Dim bResult As Boolean = False
-        Dim sysID As Long = GetSYSIDfromTEXT("s3STOCKDESCRIPTION", "sOURCODE", sCode)
-        If sysID <> 0 Then
+        If GetSYSIDfromTEXT("s3STOCKDESCRIPTION", "sOURCODE", sCode) <> 0 Then
             bResult = True
         End If
         Return bResult
