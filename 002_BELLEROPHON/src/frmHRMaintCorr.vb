@@ -170,8 +170,7 @@ Public Class frmHRMaintCorr
         ' seeded only into an empty table.
         myExec.CommandText = myExecstring
         myExec.Connection = myDad.myOleConnection
-        Dim myRet As Object = myExec.ExecuteScalar()
-        If myRet Is Nothing Then
+        If myExec.ExecuteScalar() Is Nothing Then
             PopSQLFields()
         End If
 
