@@ -772,8 +772,7 @@ Partial Public Class frmSalesOrdsMaint
         End If
 
         If bError = False Then
-            Dim myHand As String = cboxItemHanding.Text
-            If cboxItemHanding.Properties.Items.Contains(myHand) Then
+            If cboxItemHanding.Properties.Items.Contains(cboxItemHanding.Text) Then
                 bError = False
             Else
                 bError = True
