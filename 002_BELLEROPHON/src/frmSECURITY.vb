@@ -389,7 +389,7 @@ Public Class frmSECURITY
                 s3GBCode.GetNewSeed(myDad).ToString & "," & lvModules.SelectedItems(0).SubItems(0).Text & "," & lvScreens.SelectedItems(0).SubItems(0).Text & _
                 ",?,?)"
                 cmd.CommandText = cmdtext
-                cmd.Parameters.AddWithValue("?", myText.ToString)
+                cmd.Parameters.AddWithValue("?", myText)
                 cmd.Parameters.AddWithValue("?", myName.ToString)
                 Try
                     cmd.ExecuteScalar()
