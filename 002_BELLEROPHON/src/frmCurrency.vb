@@ -51,10 +51,10 @@ Public Class frmCurrency
         sSql = sSql & "FROM s3EXTERNAL ORDER BY eINDEX"
 
         Dim daTest As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(sSql, myDad.myOleConnection)
-        Dim Val As DataTable = New DataTable("VAT")
-        daTest.Fill(Val)
+        Dim vatTable As DataTable = New DataTable("VAT")
+        daTest.Fill(vatTable)
 
-        Me.GridVAT.DataSource = Val
+        Me.GridVAT.DataSource = vatTable
         ' The ID column is hidden but can still be read with GetRowCellValue.
         Me.GridViewVAT.Columns(0).Visible = False
         Me.GridViewVAT.Columns(1).Width = 60
