@@ -64,7 +64,7 @@ Public Class frmManuSawQueue
     Dim oda As OleDb.OleDbDataAdapter
     Dim strSql As String = ""
     Dim rsTemp = New ADODB.Recordset
-    Dim dwc As DataTable
+    Dim machinesTable As DataTable
     strSql = "SELECT sSYSMACHINES, sMNAME " & _
                   "FROM agMACHINES " & _
                    "ORDER BY sMNAME asc"
@@ -74,8 +74,8 @@ Public Class frmManuSawQueue
     rsTemp.Open(strSql, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
     oda = New OleDb.OleDbDataAdapter(strSql, myDad.myOleConnection)
-    dwc = New DataTable("saw lists")
-    oda.Fill(dwc)
+    machinesTable = New DataTable("saw lists")
+    oda.Fill(machinesTable)
     If rsTemp.RecordCount > 0 Then
       rsTemp.MoveFirst()
       Do While Not rsTemp.EOF()
