@@ -91,15 +91,15 @@ Public Class frmReports
         ' report names are expected to be unique.
         RptName = dgvDiv.SelectedCells(0).Value.ToString
         Try
-            Dim MID As Int64
+            Dim reportID As Int64
             Try
-                MID = GetID("SYSID", "s3REPORTSTORE", "rNAME='" & CheckString(dgvDiv.SelectedCells(0).Value.ToString) & "'", myDad)
+                reportID = GetID("SYSID", "s3REPORTSTORE", "rNAME='" & CheckString(dgvDiv.SelectedCells(0).Value.ToString) & "'", myDad)
                 ' A zero ID means no row matched the name, and the counters are left untouched.
-                If MID <> 0 Then
+                If reportID <> 0 Then
                     ' Usage is recorded before the report loads, so a run that later fails is
                     ' still counted. The inner Try keeps a failed update from blocking the report.
-                    UpdateData("s3REPORTSTORE", "iRUNCOUNT", "iRUNCOUNT+1", "SYSID=" & MID.ToString, myDad)
-                    UpdateData("s3REPORTSTORE", "dLASTRUNDATE", "'" & Format(Now, "MM/dd/yyyy HH:mm") & "'", "SYSID=" & MID.ToString, myDad)
+                    UpdateData("s3REPORTSTORE", "iRUNCOUNT", "iRUNCOUNT+1", "SYSID=" & reportID.ToString, myDad)
+                    UpdateData("s3REPORTSTORE", "dLASTRUNDATE", "'" & Format(Now, "MM/dd/yyyy HH:mm") & "'", "SYSID=" & reportID.ToString, myDad)
                 End If
             Catch ex As Exception
 
