@@ -53,15 +53,15 @@ Public Class frmUserShortcuts
     End Sub
 
     Private Sub DoHelp(ByVal sender As Object, ByVal e As EventArgs)
-        Dim t1 As String = ""
+        Dim helpCaption As String = ""
         Try
             ' Read late-bound; a sender with no Text property falls back to "Help".
-            t1 = sender.text
+            helpCaption = sender.text
         Catch ex As Exception
-            t1 = "Help"
+            helpCaption = "Help"
         End Try
-        If t1 = "" Then t1 = "Help"
-        s3GBCode.ShowHelp(Me.Name, sender.Name, myDad, t1, Nothing)
+        If helpCaption = "" Then helpCaption = "Help"
+        s3GBCode.ShowHelp(Me.Name, sender.Name, myDad, helpCaption, Nothing)
     End Sub
     ''' <summary>
     ''' Recurses into every nesting level. Only controls present at the time get the hover handler.
