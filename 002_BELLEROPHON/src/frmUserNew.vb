@@ -109,7 +109,7 @@ Public Class frmUserNew
         mySQL &= "s3CUSTOMERTYPES.DESCRIPTION, s3USER.ENABLED FROM s3USER LEFT OUTER JOIN "
         mySQL &= "s3CUSTOMERTYPES ON s3USER.CUSTTYPE = s3CUSTOMERTYPES.SYSID "
         mySQL &= "ORDER BY s3USER.USERNAME"
-        myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, -1)
+        myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         myUserCnt = myRS.RecordCount
         lblUsers.Text = myUserCnt.ToString + " Users"
         If myUserCnt > 0 Then
@@ -155,7 +155,7 @@ Public Class frmUserNew
             myDepartment = ""
 
             mySQL = "SELECT s3STAFF.SYSID,USERID,FORENAME,SURNAME,ISNULL(DIVISION,'') AS DIVISION,s3STAFFDEPARTMENTS.DEPARTMENT AS DEPT FROM s3STAFF LEFT OUTER JOIN s3STAFFDEPARTMENTS ON s3STAFF.DEPARTMENT = s3STAFFDEPARTMENTS.SYSID WHERE USERID=0 ORDER BY FORENAME,SURNAME"
-            myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, -1)
+            myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
             myStaffCnt = myRS.RecordCount
             lblStaff.Text = myStaffCnt.ToString + " Staff Members without User Names"
             If myStaffCnt > 0 Then
@@ -539,7 +539,7 @@ Public Class frmUserNew
         Dim myRS As New Recordset
         Dim mySQL As String
         mySQL = "SELECT * FROM s3CUSTOMERTYPES"
-        myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, -1)
+        myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
         If myRS.RecordCount > 0 Then
             myRS.MoveFirst()
             myComboBox.Items.Clear()
@@ -581,7 +581,7 @@ Public Class frmUserNew
                 Dim k As Integer
                 Dim myRS As New ADODB.Recordset
                 mySQL = "exec s3whosin"
-                myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenForwardOnly, -1)
+                myRS.Open(mySQL, myDad.myConnection, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockUnspecified)
                 myRS.MoveFirst()
                 k = 0
                 While Not myRS.EOF
