@@ -316,10 +316,8 @@ Public Class frmStockBOM
     ''' Returns the SYSID of this child's row under the current item, or 0 when there is none.
     ''' </summary>
     Public Function alreadyInBOM(ByVal stockID As Integer) As Integer
-        Dim iID As Integer = 0
         myCMD.CommandText = "SELECT SYSID FROM s3BILLOFMATERIALS WHERE BCHILD = " & stockID & " AND BSTOCKID = " & frmStock.recordID
-        iID = s3GBCode.FixNullInt(myCMD.ExecuteScalar())
-        Return iID
+        Return s3GBCode.FixNullInt(myCMD.ExecuteScalar())
     End Function
 
     ''' <summary>
