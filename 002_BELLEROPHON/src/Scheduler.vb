@@ -259,18 +259,18 @@ Public Class Scheduler
         ' iBox starts at 0 so the first panel reads index 1. The day counters start at -1 so the
         ' first offset is 0.
         Dim iBox As Integer = 0 ' control index
-        Dim iDi As Integer = -1 ' number of days
-        Dim iLi As Integer = -1
+        Dim dateOffset As Integer = -1 ' number of days
+        Dim weekdayOffset As Integer = -1
         Dim rBox As RichTextBox
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "y" Then
-                iLi = iLi + 1
-                pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(iLi), "dddd")
+                weekdayOffset = weekdayOffset + 1
+                pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(weekdayOffset), "dddd")
             End If
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "d" Then
-                iDi = iDi + 1
-                pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(iDi), "d MMMM")
+                dateOffset = dateOffset + 1
+                pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(dateOffset), "d MMMM")
             End If
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "p" Then
                 iBox = iBox + 1
