@@ -65,7 +65,7 @@ Public Class frmCapacityForecastTabs
 
         m_sSQL = "SELECT SYSID , sTYPECODE, sTYPEDESC as 'Name'"
         m_sSQL = m_sSQL & "   FROM s3STOCKTYPES ORDER BY sTYPEDESC ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daProduct = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtProduct = New DataTable("Product Types")
@@ -103,7 +103,7 @@ Public Class frmCapacityForecastTabs
 
         m_sSQL = "SELECT SYSID, oCODE, oDESCRIPTION as 'Progress Level', oORDER"
         m_sSQL = m_sSQL & "   FROM s3ORDERPROGRESS ORDER BY oORDER ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daOrder = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtOrder = New DataTable("progress")
@@ -241,7 +241,7 @@ Public Class frmCapacityForecastTabs
                 sTemp = sTemp & "','" & s3GBCode.CheckString(tagValue)
                 sTemp = sTemp & "','" & tagviewstring
                 sTemp = sTemp & "')"
-                rsTemp.Open(sTemp, myDad.myConnection, 1, -1)
+                rsTemp.Open(sTemp, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                 Call refreshGrid()
             Else
                 Exit Sub
@@ -263,7 +263,7 @@ Public Class frmCapacityForecastTabs
         m_sSQL = m_sSQL & "  FROM agCAPFORECAST  as x inner join"
         m_sSQL = m_sSQL & "  s3ORDERPROGRESS as y on x.sPROGRESS = oORDER "
         m_sSQL = m_sSQL & "  ORDER BY sSYSCAPFORECAST ASC"
-        rsTemp.Open(m_sSQL, myDad.myConnection, 1, -1)
+        rsTemp.Open(m_sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         daOrder = New OleDb.OleDbDataAdapter(m_sSQL, myDad.myOleConnection)
         dtOrder = New DataTable("active")
@@ -287,7 +287,7 @@ Public Class frmCapacityForecastTabs
             sTemp = sTemp & "   WHERE sSYSCAPFORECAST = '" & GridView1.GetFocusedRowCellValue("sSYSCAPFORECAST".ToString)
             sTemp = sTemp & "'"
 
-            rsTemp.Open(sTemp, myDad.myConnection, 1, -1)
+            rsTemp.Open(sTemp, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             Call refreshGrid()
         End If
@@ -360,7 +360,7 @@ Public Class frmCapacityForecastTabs
 
     Private Sub refreshSchedBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles refreshSchedBtn.Click
 
-        Dim billingType As String
+        Dim forecastSQL As String
         Me.Cursor = Cursors.WaitCursor
         Dim itemCount As Integer = 0
         SchedulerStorage1.Appointments.Clear()
@@ -387,9 +387,9 @@ Public Class frmCapacityForecastTabs
                 If day < 5 Then
                     startDate = startDate.AddDays(1)
 
-                    billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
-                    billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    rs.Open(billingType, myDad.myConnection, 1, -1)
+                    forecastSQL = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
+                    forecastSQL = forecastSQL & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
+                    rs.Open(forecastSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
                     If rs.RecordCount > 0 Then
 
                         rs.MoveFirst()
@@ -461,21 +461,21 @@ Public Class frmCapacityForecastTabs
                     rs.Close()
                 ElseIf day = 6 Then
                     startDate = startDate.AddDays(1)
-                    Dim ndate As ADODB.Recordset = New ADODB.Recordset
-                    billingType = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
-                    billingType = billingType & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
-                    ndate.Open(billingType, myDad.myConnection, 1, -1)
-                    If ndate.RecordCount > 0 Then
+                    Dim forecastRS As ADODB.Recordset = New ADODB.Recordset
+                    forecastSQL = "SELECT sSYSCAPFORECAST, sPRODUCTTYPES, sORDERTYPE, sPROGRESS, sLABEL, sOPERATOR, sTAGGED"
+                    forecastSQL = forecastSQL & "   FROM agCAPFORECAST ORDER BY sSYSCAPFORECAST ASC"
+                    forecastRS.Open(forecastSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+                    If forecastRS.RecordCount > 0 Then
 
-                        ndate.MoveFirst()
+                        forecastRS.MoveFirst()
 
-                        For itemfound = 0 To ndate.RecordCount - 1
+                        For itemfound = 0 To forecastRS.RecordCount - 1
                             itemCount = itemCount + 1
                             Dim app As DevExpress.XtraScheduler.Appointment = SchedulerStorage1.CreateAppointment(DevExpress.XtraScheduler.AppointmentType.Normal)
                             Dim countr As Long = (results(week, 0, itemfound) + results(week, 1, itemfound) + results(week, 2, itemfound) + results(week, 3, itemfound) + results(week, 4, itemfound))
                             Dim countu As Long = (Unpacked(week, 0, itemfound) + Unpacked(week, 1, itemfound) + Unpacked(week, 2, itemfound) + Unpacked(week, 3, itemfound) + Unpacked(week, 4, itemfound))
                             app.AllDay = True
-                            app.Subject = ndate.Fields("sLABEL").Value.ToString & ": " & countr & "/" & countu
+                            app.Subject = forecastRS.Fields("sLABEL").Value.ToString & ": " & countr & "/" & countu
                             app.Start = startDate
                             app.End = startDate
                             SchedulerStorage1.Appointments.Add(app)
@@ -496,11 +496,11 @@ Public Class frmCapacityForecastTabs
                                     SchedulerStorage1.Appointments.Items(itemCount - 1).LabelId = 3
                                 End If
                             End If
-                            ndate.MoveNext()
+                            forecastRS.MoveNext()
                         Next
 
                     End If
-                    ndate.Close()
+                    forecastRS.Close()
                 Else
                     startDate = startDate.AddDays(1)
                 End If

@@ -100,8 +100,7 @@ Private Structure Edgeinfo
     ''' </summary>
     Private Function CheckExists(ByVal sCode As String) As Boolean
         Dim bResult As Boolean = False
-        Dim sysID As Long = GetSYSIDfromTEXT("s3STOCKDESCRIPTION", "sOURCODE", sCode)
-        If sysID <> 0 Then
+        If GetSYSIDfromTEXT("s3STOCKDESCRIPTION", "sOURCODE", sCode) <> 0 Then
             bResult = True
         End If
         Return bResult
@@ -510,7 +509,7 @@ Private Structure Edgeinfo
             Cursor.Current = Cursors.WaitCursor
             btnExport.Enabled = False
             myQRY = ""
-            myRs.Open(myQRY, myDad.myConnection, 1, -1)
+            myRs.Open(myQRY, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
                 Try

@@ -64,18 +64,18 @@ Public Class frmManuSawQueue
     Dim oda As OleDb.OleDbDataAdapter
     Dim strSql As String = ""
     Dim rsTemp = New ADODB.Recordset
-    Dim dwc As DataTable
+    Dim machinesTable As DataTable
     strSql = "SELECT sSYSMACHINES, sMNAME " & _
                   "FROM agMACHINES " & _
                    "ORDER BY sMNAME asc"
 
     ' Keyset cursor (1) so RecordCount is valid for the empty check below.
     Try
-    rsTemp.Open(strSql, myDad.myConnection, 1, -1)
+    rsTemp.Open(strSql, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
     oda = New OleDb.OleDbDataAdapter(strSql, myDad.myOleConnection)
-    dwc = New DataTable("saw lists")
-    oda.Fill(dwc)
+    machinesTable = New DataTable("saw lists")
+    oda.Fill(machinesTable)
     If rsTemp.RecordCount > 0 Then
       rsTemp.MoveFirst()
       Do While Not rsTemp.EOF()

@@ -8,16 +8,16 @@ Public Class frmShowReports
     ''' Text member or its text is empty.
     ''' </summary>
     Private Sub DoHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim q As String
+        Dim strCtlText As String
         Try
-            q = CStr(sender.text)
+            strCtlText = CStr(sender.text)
         Catch ex As Exception
-            q = "Help"
+            strCtlText = "Help"
         End Try
 
-        If q = "" Then q = "Help"
+        If strCtlText = "" Then strCtlText = "Help"
 
-        ShowHelp(Me.Name, sender.Name, myDad, q, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, strCtlText, Nothing)
     End Sub
     ''' <summary>
     ''' Walks the control tree depth-first, so controls nested in panels and tab pages also get the
@@ -392,13 +392,13 @@ Public Class frmShowReports
 
                 crParam1.Name = "@START"
                 ' Only the date part is sent, as MM/dd/yyyy text.
-                myParamString = Format(CDate(dtpFrom.DateTime), "MM/dd/yyyy")
+                myParamString = Format(dtpFrom.DateTime, "MM/dd/yyyy")
                 dParam1.Value = myParamString
                 crParam1.CurrentValues.Add(dParam1)
                 ParamFields.Add(crParam1)
 
                 crParam2.Name = "@END"
-                myParamString = Format(CDate(dtpTo.DateTime), "MM/dd/yyyy")
+                myParamString = Format(dtpTo.DateTime, "MM/dd/yyyy")
                 dParam2.Value = myParamString
                 crParam2.CurrentValues.Add(dParam2)
                 ParamFields.Add(crParam2)

@@ -168,8 +168,7 @@ Public Class frmStockBOM
             treeBom.Columns("SideNumber").Visible = True
         End If
 
-        Dim dtTmp As DataTable = s3GBCode.GetMyPartsDT(sStockID, myDad)
-        grdBOM2.DataSource = dtTmp
+        grdBOM2.DataSource = s3GBCode.GetMyPartsDT(sStockID, myDad)
         If grdViewBOM2.RowCount > 0 Then
             grdViewBOM2.Columns("Check").VisibleIndex = 0
             grdViewBOM2.Columns("SYSID").Visible = False
@@ -317,10 +316,8 @@ Public Class frmStockBOM
     ''' Returns the SYSID of this child's row under the current item, or 0 when there is none.
     ''' </summary>
     Public Function alreadyInBOM(ByVal stockID As Integer) As Integer
-        Dim iID As Integer = 0
         myCMD.CommandText = "SELECT SYSID FROM s3BILLOFMATERIALS WHERE BCHILD = " & stockID & " AND BSTOCKID = " & frmStock.recordID
-        iID = s3GBCode.FixNullInt(myCMD.ExecuteScalar())
-        Return iID
+        Return s3GBCode.FixNullInt(myCMD.ExecuteScalar())
     End Function
 
     ''' <summary>
@@ -564,8 +561,7 @@ Public Class frmStockBOM
         Dim iCount As Integer = 0
         Dim i As Integer
         For i = 0 To grdViewBOM2.RowCount - 1
-            Dim cRow As DataRow = grdViewBOM2.GetDataRow(i)
-            cRow.Item("Check") = True
+            grdViewBOM2.GetDataRow(i).Item("Check") = True
         Next
         ' Unchecking again makes the check item act like a plain menu command on the next click.
         bCHTickAll.Checked = False
@@ -575,8 +571,7 @@ Public Class frmStockBOM
         Dim iCount As Integer = 0
         Dim i As Integer
         For i = 0 To grdViewBOM2.RowCount - 1
-            Dim cRow As DataRow = grdViewBOM2.GetDataRow(i)
-            cRow.Item("Check") = False
+            grdViewBOM2.GetDataRow(i).Item("Check") = False
         Next
         bCHUnTickAll.Checked = False
     End Sub

@@ -42,7 +42,7 @@ Public Class frmStockDetails
         bUpdate = False
         Dim myOleDbAdapter As OleDbDataAdapter
         Dim dtJServe As DataTable
-        Dim dym As DataTable
+        Dim transTable As DataTable
 
         bListPriceProdsChg = False
         bListPriceOptsChg = False
@@ -83,7 +83,7 @@ Public Class frmStockDetails
             strSQL = strSQL & " WHERE s3STOCKMASTER.SYSID = " & recID
         End If
 
-        recSTOCK.Open(strSQL, myDad.myConnection, 1)
+        recSTOCK.Open(strSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
 
         ' When no row is found, the controls keep the previous item's values. The list-price grid
         ' below is still reloaded for currStockID.
@@ -116,10 +116,10 @@ Public Class frmStockDetails
             rgListRound.SelectedIndex = CInt(recSTOCK.Fields("LPRNDOPT").Value)
 
 
-            dym = New DataTable
+            transTable = New DataTable
 
-            dym = frmStock.getTransGrid(frmStock.recordID, True).Tables("Transactions")
-            grdStockTrans.DataSource = dym
+            transTable = frmStock.getTransGrid(frmStock.recordID, True).Tables("Transactions")
+            grdStockTrans.DataSource = transTable
             If grdViewStockTrans.Columns.Count > 0 Then
                 grdViewStockTrans.Columns("sysSTOCKTRANSACTION").Visible = False
                 ' Only the first nine columns stay visible, less the hidden sysSTOCKTRANSACTION
@@ -470,7 +470,7 @@ Public Class frmStockDetails
             Dim strUpDate As String = ""
             Dim strChildUpDate As String = ""
             Dim myBool As Boolean
-            Dim secConstInt As Integer = 0
+            Dim collFreqID As Integer = 0
             Dim i As Integer = 0
 
             cmCommand.Connection = myDad.myOleConnection
@@ -512,7 +512,7 @@ Public Class frmStockDetails
             End If
 
             ' The frequency id is looked up from the combo text even when the combo is hidden.
-            secConstInt = s3GBCode.GetID("SYSSTOCKCOLLSETFREQ", "agSTOCKCOLLSETFREQ", "VNAME = '" & QuoteText(cbCollFreq.Text) & "'", myDad)
+            collFreqID = s3GBCode.GetID("SYSSTOCKCOLLSETFREQ", "agSTOCKCOLLSETFREQ", "VNAME = '" & QuoteText(cbCollFreq.Text) & "'", myDad)
 
             strUpDate = "UPDATE S3STOCKDESCRIPTION SET SDESCRIPTION = '" & s3GBCode.CheckString(txtLDesc.Text) & "', "
             strUpDate += "SSHORTDESC = '" & s3GBCode.CheckString(frmStock.txtSDesc.Text) & "',"
@@ -529,7 +529,7 @@ Public Class frmStockDetails
             strChildUpDate += " AlertText = '" & s3GBCode.CheckString(txtAlertText.Text) & "', bUNIQUE = '" & chUnique.Checked & "', bNOREPLENISH = '" & chReplen.Checked & "', "
             strChildUpDate += " iPostType = " & s3GBCode.GetID("SYSDISPATCHTYPES", "AGDISPATCHTYPES", "SNAME = '" & QuoteText(cbDefPost.SelectedItem) & "'", myDad) & ", BPOSTALITEM = '" & chPost.Checked & "', "
             strChildUpDate += " iLISTPRICERND = '" & chkboxListOptRound.Checked.ToString & "',iLISTPRICERNDOPT=" & rgListRound.SelectedIndex.ToString
-            strChildUpDate += " , SYSSTOCKCOLLSETFREQ = " & secConstInt
+            strChildUpDate += " , SYSSTOCKCOLLSETFREQ = " & collFreqID
             strChildUpDate += " WHERE SSTOCKID = " & stockID & ";"
 
             strChildUpDate += " DELETE FROM agSTOCKAVAILABILITY WHERE STOCKID = " & stockID & ";"
@@ -803,7 +803,7 @@ Public Class frmStockDetails
 
         sSQL = "SELECT * FROM s3STOCKDESCRIPTION WHERE sOURCODE='" & Replace(myCode, "'", "''") & "'"
         If stockID > 0 Then sSQL = sSQL & " AND SSTOCKID <> " & stockID
-        rec3.Open(sSQL, myDad.myConnection, 1)
+        rec3.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
         If rec3.RecordCount > 0 Then CheckCodeExists = True
         rec3.Close()
 
@@ -836,8 +836,8 @@ Public Class frmStockDetails
         dtExp.EditValue = ""
         dtExp.Enabled = False
 
-        Dim dym As New DataTable
-        grdStockTrans.DataSource = dym
+        Dim transTable As New DataTable
+        grdStockTrans.DataSource = transTable
 
         bUpdate = True
     End Sub
@@ -1125,7 +1125,7 @@ Public Class frmStockDetails
         sMYSQL = "SELECT * FROM PARTS WHERE PRODUCTID =" & MyRec.Fields("PRODUCTID").Value.ToString
 
         Try
-            MyRec2.Open(sMYSQL, MyConn2, 1)
+            MyRec2.Open(sMYSQL, MyConn2, ADODB.CursorTypeEnum.adOpenKeyset)
             Try
                 ' MoveFirst throws on an empty result, which is reported as the product not
                 ' existing.
@@ -1142,7 +1142,7 @@ Public Class frmStockDetails
         MyConn2.Close()
 
         iStockSYSCODE = newStockCode
-        frmStock.frmStructure.ImportImage(newStockCode.ToString, frmStock.rbTxtNewItem.EditValue)
+        frmStock.frmStructure.ImportImage(newStockCode, frmStock.rbTxtNewItem.EditValue)
 
         frmStock.getRecord(newStockCode)
         frmStock.setScreenStatus("all", frmStock.recordID, True)

@@ -170,7 +170,7 @@ Public Class frmStockLevels
 
         sSQL = "SELECT * FROM s3STOCKRANGELEVELS where sStockID=" & frmStock.recordID & " AND sRANGEID=" & rangeID
 
-        myRSlevels.Open(sSQL, myDad.myConnection, 1, -1)
+        myRSlevels.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         If myRSlevels.RecordCount > 0 Then
             myRSlevels.MoveFirst()
@@ -215,7 +215,7 @@ Public Class frmStockLevels
         sSQL = "SELECT * FROM s3STOCKLOCLEVEL where sStockID=" & frmStock.recordID & " AND sCOLOURID=" & rangeID & " ORDER BY SYSID ASC"
 
 
-        myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+        myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
         If myRSlevLoc.RecordCount > 0 Then
 
@@ -234,7 +234,7 @@ Public Class frmStockLevels
             locLvlID = myRSlevLoc.Fields("SYSID").Value.ToString
             sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-            myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+            myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
 
             If myRSlocation.RecordCount > 0 Then
@@ -357,7 +357,7 @@ Public Class frmStockLevels
     End Sub
     Private Sub btnColourNewLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewLoc.Click
 
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
             If grdViewLevels.FocusedRowHandle >= 0 Then
                 If Not frmStock.bLoading Then Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
@@ -447,7 +447,7 @@ Public Class frmStockLevels
 
     End Sub
     Private Sub btnColourBase_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBase.Click
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
 
             Dim bStillUpdating As Boolean = False
 
@@ -525,7 +525,7 @@ Public Class frmStockLevels
     End Sub
     Private Sub btnColourRemLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemLoc.Click
 
-        If CanUserAccessNew(myDad, Me.Name, CType(sender, Object).Name, myDad.UserId.ToString, False, False) Then
+        If CanUserAccessNew(myDad, Me.Name, sender.Name, myDad.UserId.ToString, False, False) Then
 
             Dim myCMD As New OleDbCommand
             myCMD.Connection = myDad.myOleConnection
@@ -719,7 +719,7 @@ Public Class frmStockLevels
             sSQL = sSQL & " AND SYSID >" & locLvlID & " ORDER BY SYSID ASC"
 
 
-            myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+            myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
             If myRSlevLoc.RecordCount > 0 Then
                 myRSlevLoc.MoveFirst()
@@ -729,7 +729,7 @@ Public Class frmStockLevels
                 locLvlID = myRSlevLoc.Fields("SYSID").Value
                 sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-                myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+                myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
 
                 If myRSlocation.RecordCount > 0 Then
@@ -802,7 +802,7 @@ Public Class frmStockLevels
                 ' first.
                 sSQL = sSQL & " AND SYSID <" & locLvlID & " ORDER BY SYSID DESC"
 
-                myRSlevLoc.Open(sSQL, myDad.myConnection, 1, -1)
+                myRSlevLoc.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
                 If myRSlevLoc.RecordCount > 0 Then
                     myRSlevLoc.MoveFirst()
@@ -814,7 +814,7 @@ Public Class frmStockLevels
                     locLvlID = myRSlevLoc.Fields("SYSID").Value
                     sSQL = "SELECT TOP 1 * FROM s3STOCKLOCATIONS where SYSID=" & myRSlevLoc.Fields("sLOCATIONID").Value.ToString
 
-                    myRSlocation.Open(sSQL, myDad.myConnection, 1, -1)
+                    myRSlocation.Open(sSQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
 
                     If myRSlocation.RecordCount > 0 Then
                         myRSlevLoc.MoveFirst()
@@ -933,14 +933,14 @@ Public Class frmStockLevels
     Private Sub DoHelp(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim hText As String
         Try
-            hText = CType(sender, Object).text
+            hText = sender.text
         Catch ex As Exception
             hText = "Help"
         End Try
 
         ' Controls without text, or whose text cannot be read, fall back to "Help".
         If hText = "" Then hText = "Help"
-        ShowHelp(Me.Name, CType(sender, Object).Name, myDad, hText, Nothing)
+        ShowHelp(Me.Name, sender.Name, myDad, hText, Nothing)
     End Sub
     ''' <summary>
     ''' Walks every nested control so hover help reaches controls inside panels and split containers

@@ -139,7 +139,7 @@ Public Class frmSysAlerts
             mySelect = mySelect & "WHERE s3USERMESSAGES.SENTTO = " & myDad.UserId.ToString & myUsers
             mySelect = mySelect & " ORDER BY [Sent Date], [Sent Time]"
 
-            myRs.Open(mySelect, myDad.myConnection, 1, -1, -1)
+            myRs.Open(mySelect, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified, -1)
             Try
             If myRs.RecordCount > 0 Then
                 myRs.MoveFirst()
@@ -237,7 +237,7 @@ Public Class frmSysAlerts
     Private Sub ShowMsg()
         txtMsg.Text = ""
         txtMsg.Text = "Message From: " & SchedAlerts.SelectedAppointments(0).Subject
-        txtMsg.Text = txtMsg.Text & Chr(13) & Chr(10)
+        txtMsg.Text = txtMsg.Text & vbCrLf
         txtMsg.Text = txtMsg.Text & SchedAlerts.SelectedAppointments(0).Description
 
     End Sub

@@ -40,7 +40,7 @@ Public Class frmUserShortcuts
         SQL &= "((SELECT TOP (1) STATUS FROM s3USERMOVEMENTS AS s3USERMOVEMENTS_3 "
         SQL &= "WHERE(s3USER.SYSID = USERID) ORDER BY sDate DESC, sTime DESC) NOT LIKE 'WEB%') "
         SQL &= "ORDER BY s3STAFF.FORENAME, s3STAFF.SURNAME"
-        rsUsers.Open(SQL, myDad.myConnection, 1, -1)
+        rsUsers.Open(SQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         rsUsers.Close()
         Dim da As New System.Data.OleDb.OleDbDataAdapter(SQL, myDad.myOleConnection)
         Dim dt As New DataTable("Users")
@@ -53,15 +53,15 @@ Public Class frmUserShortcuts
     End Sub
 
     Private Sub DoHelp(ByVal sender As Object, ByVal e As EventArgs)
-        Dim t1 As String = ""
+        Dim helpCaption As String = ""
         Try
             ' Read late-bound; a sender with no Text property falls back to "Help".
-            t1 = sender.text
+            helpCaption = sender.text
         Catch ex As Exception
-            t1 = "Help"
+            helpCaption = "Help"
         End Try
-        If t1 = "" Then t1 = "Help"
-        s3GBCode.ShowHelp(Me.Name, sender.Name, myDad, t1, Nothing)
+        If helpCaption = "" Then helpCaption = "Help"
+        s3GBCode.ShowHelp(Me.Name, sender.Name, myDad, helpCaption, Nothing)
     End Sub
     ''' <summary>
     ''' Recurses into every nesting level. Only controls present at the time get the hover handler.
