@@ -61,6 +61,7 @@ Partial Module s3GBCode
                     End If
                 End If
             Catch ex As Exception
+                bAccess = False
                 ' This box is shown even when bShowMsg is False.
                 cMsgBoxOK("Ok", "There was an Error checking your Access Level. You have been automatically Denied Access. Contact I.T. for further Assistance.", "Error", False, False)
             End Try

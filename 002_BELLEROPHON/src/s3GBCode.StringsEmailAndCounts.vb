@@ -461,6 +461,7 @@ Partial Module s3GBCode
                 End If
                 If CanUserAccess = False Then cMsgBoxOK("Ok", "Contact your SuperUser or Line Manager.", "ACCESS DENIED", True, False)
             Catch ex As Exception
+                CanUserAccess = False
                 cMsgBoxOK("Ok", "There was an Error checking your Access Level. You have been automatically Denied Access. Contact I.T. for further Assistance.", "Error", False, False)
             End Try
         Else
