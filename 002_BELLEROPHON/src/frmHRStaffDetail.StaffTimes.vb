@@ -232,7 +232,7 @@ Partial Public Class frmHRStaffDetail
                 End If
 
                 If myReader("dTHUSTART") IsNot System.DBNull.Value Then
-                    dWorkWeek.bMon = True
+                    dWorkWeek.bThurs = True
                     dWorkWeek.ThursStart = myReader("dTHUSTART")
                     dWorkWeek.ThursLunchStart = myReader("dTHULUNCHSTART")
                     dWorkWeek.ThursLunchFin = myReader("dTHULUNCHFIN")
