@@ -852,6 +852,23 @@ Public Class HrJobs
         Assert.Equal(pages, staff.tabStaff.TabPages.Count)
     End Sub
 
+    ' A member's stored week with Thursday hours (and no Monday), as the schedule's Save writes it,
+    ' opens with Thursday ticked and its times, and Monday not ticked.
+    <Fact>
+    Public Sub StaffViewShowsAStoredThursday()
+        Dim id = NewStaff("Thea", "Thursday").myStaffID
+        s.Sql("UPDATE agHRSTAFFHOURS SET dMONSTART = NULL, dTHUSTART = ?, dTHULUNCHSTART = ?, dTHULUNCHFIN = ?, dTHUFIN = ? WHERE sSTAFFID = ?",
+              "01/01/1900 09:00:00", "01/01/1900 12:00:00", "01/01/1900 13:00:00", "01/01/1900 17:00:00", id)
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Thea Thursday")
+        Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Assert.True(d.chkThursday.Checked)
+        Assert.False(d.chkMonday.Checked)
+        Assert.Equal("17:00", d.timeFinThursday.Time.ToString("HH:mm"))
+    End Sub
+
     ' Edit Absence on the staff calendar moves an absence to other days of its month: it is kept on
     ' its new days only.
     <Fact>

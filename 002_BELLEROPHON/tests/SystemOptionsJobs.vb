@@ -103,6 +103,25 @@ Public Class SystemOptionsJobs
         Assert.False(s.Main.IsDisposed)
     End Sub
 
+    ' A user with a personal right to System Options (the rows the Security screen writes) whose
+    ' access level is empty: the check's error denies the screen, as its box says.
+    <Fact>
+    Public Sub AnErrorCheckingAccessDeniesTheScreen()
+        s.Sql("INSERT INTO s3SECURITYMODULES (SYSID, mMODULENAME) VALUES (?, ?)", 957001, "Main")
+        s.Sql("INSERT INTO s3SECURITYFORMS (SYSID, mMODULEID, sSCREENNAME, sFORMNAME) VALUES (?, ?, ?, ?)", 957002, 957001, "Main", s.Main.Name)
+        s.Sql("INSERT INTO s3SECURITYBUTTONS (SYSID, fMODULEID, fFORMID, bBUTTONNAME, bBUTTONSYSNAME) VALUES (?, ?, ?, ?, ?)", 957003, 957001, 957002, "System Options", s.Main.ribcMain.Items(1).Name)
+        s.Sql("INSERT INTO s3SECURITYACCESS (SYSID, USERID, oOPTIONID) VALUES (?, ?, ?)", 957004, s.Main.UserId, 957003)
+        s.Sql("UPDATE s3USER SET ACCESSLEVEL = NULL WHERE SYSID = ?", s.Main.UserId)
+        Try
+            Dim n = s.Boxes.Said.Count
+            Assert.Null(s.SysMenu())
+            Assert.Equal({"There was an Error checking your Access Level. You have been automatically Denied Access. Contact I.T. for further Assistance."}, s.Boxes.Said.Skip(n))
+        Finally
+            s.Sql("UPDATE s3USER SET ACCESSLEVEL = 10 WHERE SYSID = ?", s.Main.UserId)
+            s.Sql("DELETE FROM s3SECURITYACCESS WHERE SYSID = ?", 957004)
+        End Try
+    End Sub
+
     ' Switch User refuses a wrong password and keeps the user who is logged in.
     <Fact>
     Public Sub SwitchUserRefusesAWrongPassword()
