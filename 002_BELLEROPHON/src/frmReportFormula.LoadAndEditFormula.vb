@@ -440,9 +440,9 @@ Partial Public Class frmReportFormula
                             myFormulaForm2.newFormula = New frmReports2.Formula
                             myFormulaForm2.newFormula.Operations = New ArrayList
                             myFormulaForm2.newStatement = tempFormula.Statement
-                            ' Same as the stored-formula path: the child's statement starts with
-                            ' an empty Conditions list.
-                            myFormulaForm2.newStatement.Conditions = New ArrayList
+                            ' Same as the stored-formula path: the child's statement keeps its
+                            ' conditions, and gets an empty list only when it has none.
+                            If myFormulaForm2.newStatement.Conditions Is Nothing Then myFormulaForm2.newStatement.Conditions = New ArrayList
                         End If
                         'giving the newly modified if statement to the formulaform
                         tempFormula.Statement = newStatement
@@ -472,9 +472,9 @@ Partial Public Class frmReportFormula
                             myFormulaForm2.newFormula = New frmReports2.Formula
                             myFormulaForm2.newFormula.Operations = New ArrayList
                             myFormulaForm2.newStatement = rightSideFormula.Statement
-                            ' The statement handed to the child keeps its other settings but gets
-                            ' a new, empty Conditions list.
-                            myFormulaForm2.newStatement.Conditions = New ArrayList
+                            ' The statement handed to the child keeps its settings and its
+                            ' conditions. An empty list is given only when it has none.
+                            If myFormulaForm2.newStatement.Conditions Is Nothing Then myFormulaForm2.newStatement.Conditions = New ArrayList
                         End If
 
                         ' The stored entry's Statement and Formula are replaced by this dialog's
