@@ -461,7 +461,7 @@ Partial Public Class frmReports2
                                 sv.Value = "0"
                             End If
                         Case "Formula"
-                            sString = "Relation Formulae. " & "*" & Split(cfx.DisplayName, ",")(4)
+                            sString = "Relation Formulae ." & "*" & Split(cfx.DisplayName, ",")(4)
                             sPVal = reportx.GetCurrentColumnValue(sString)
                             If Not sPVal Is Nothing Then
                                 sv.Value = sPVal.ToString
