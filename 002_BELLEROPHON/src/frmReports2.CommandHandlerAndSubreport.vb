@@ -469,7 +469,7 @@ Partial Public Class frmReports2
                                 sv.Value = "0"
                             End If
                         Case "Static Value"
-                            sString = "Relation Static ." & Split(cfx.DisplayName, ",")(4)
+                            sString = "Relation Static ." & "@" & Split(cfx.DisplayName, ",")(4)
                             sPVal = reportx.GetCurrentColumnValue(sString)
                             If Not sPVal Is Nothing Then
                                 sv.Value = sPVal.ToString
