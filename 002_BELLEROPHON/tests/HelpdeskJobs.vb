@@ -205,6 +205,49 @@ Public Class HelpdeskJobs
         Assert.Equal("", r.Item1)
     End Sub
 
+    ' Report Creation Tool: in a running total's evaluation formula, an else part made a formula of
+    ' its own (an if statement with a condition, Save) shows that condition when opened again.
+    <Fact>
+    Public Sub ReportCreationToolShowsTheConditionsOfAnElseStatementOpenedAgain()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        s.Boxes.Run(Sub() Session.Reveal(f.bttnNewTotal))
+        s.Clicking(f.bttnNewTotal)
+        f.comboTotEvalType.SelectedItem = "Formula"
+        Dim press = GetType(DevExpress.XtraEditors.ButtonEdit).GetMethod("PressButton", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' (the else part's formula opens in a dialog over the evaluation's own)
+        Dim elseFormula = Sub(d As frmReportFormula, work As Action(Of frmReportFormula))
+                              Dim t As New Timer With {.Interval = 100}
+                              AddHandler t.Tick, Sub()
+                                                     Dim e = Application.OpenForms.OfType(Of frmReportFormula)().FirstOrDefault(Function(x) x.Visible AndAlso x IsNot d)
+                                                     If e Is Nothing Then Return
+                                                     t.Stop()
+                                                     work(e)
+                                                 End Sub
+                              t.Start()
+                              press.Invoke(d.bttnEditFormula, {d.bttnEditFormula.Properties.Buttons(0)})
+                              t.Stop()
+                          End Sub
+        Dim shown As New List(Of String)
+        s.WithDialog(Of frmReportFormula)(Sub() press.Invoke(f.bttnEditEval, {f.bttnEditEval.Properties.Buttons(0)}),
+            Sub(d)
+                d.comboElseType.SelectedItem = "Formula"
+                elseFormula(d, Sub(e)
+                                   e.radiogroupFormula.SelectedIndex = 1
+                                   Session.Click(e.bttnAddConditon)
+                                   e.comboElseType.SelectedItem = "Defined Value"
+                                   e.txtElseValue.Text = "0"
+                                   Session.Click(e.bttnSaveFormula)
+                               End Sub)
+                elseFormula(d, Sub(e)
+                                   shown.AddRange(Enumerable.Range(0, e.gridviewFormulaDetail.RowCount).Select(Function(i) CStr(e.gridviewFormulaDetail.GetRowCellValue(i, "Detail"))))
+                                   Session.Click(e.bttnCancelFormula)
+                               End Sub)
+                Session.Click(d.bttnCancelFormula)
+            End Sub)
+        Assert.Equal({"If  Then "}, shown)
+    End Sub
+
     ' The Report Creation Tool's Relationships tab, with the rows its tests add to the report tables
     ' taken out again afterwards.
     Private Sub WithRelations(ByVal work As Action(Of frmReportRelations))
