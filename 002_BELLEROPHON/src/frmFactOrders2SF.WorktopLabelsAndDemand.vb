@@ -227,7 +227,7 @@ Partial Public Class frmFactOrders2SF
                                 " AND sCOLOURID=(SELECT SYSID from s3STOCKCOLOURS WHERE sSTOCKID=? and sCOLOURID=?)"
                 ' OLE DB binds ? by position, not by name, so these four must stay in placeholder
                 ' order. bCHILD is passed twice, for the outer and the inner sSTOCKID.
-                oCmd.Parameters.AddWithValue("@sQTY", oRs.Fields("sQTY").Value)
+                oCmd.Parameters.AddWithValue("@sQTY", oRs.Fields("sQTY").Value * oRs.Fields("bQTY").Value)
                 oCmd.Parameters.AddWithValue("@sSTOCKID", oRs.Fields("bCHILD").Value)
                 oCmd.Parameters.AddWithValue("@bCHILD", oRs.Fields("bCHILD").Value)
                 oCmd.Parameters.AddWithValue("@sCOLOURID", colourId)
@@ -258,7 +258,7 @@ Partial Public Class frmFactOrders2SF
                 oCmd.CommandText = "UPDATE s3STOCKRANGELEVELS SET sALLOCATED = sALLOCATED - ?" & _
                                 " where sSTOCKID=?" & _
                                 " AND sRANGEID=?"
-                oCmd.Parameters.AddWithValue("@sQTY", oRs1.Fields("sQTY").Value)
+                oCmd.Parameters.AddWithValue("@sQTY", oRs1.Fields("sQTY").Value * oRs1.Fields("bQTY").Value)
                 oCmd.Parameters.AddWithValue("@sSTOCKID", oRs1.Fields("bCHILD").Value)
                 oCmd.Parameters.AddWithValue("@sRANGEID", rangeid)
                 oCmd.ExecuteScalar()
