@@ -101,7 +101,7 @@ Partial Public Class frmSalesOrdsNew
                     rst.MoveNext()
                 Loop
             Else
-                SaveNewOrderPrice(MyOrder, "")
+                SaveNewOrderPrice(iNewOrdNo, "")
             End If
             rst.Close()
         End If
