@@ -364,7 +364,7 @@ Partial Public Class frmStockRecords
         ' strType is "EDGE" or "GROOVE", so the lookup reads agSTOCKEDGE or agSTOCKGROOVE and
         ' their s<TYPE>CODE columns.
         strSQL = "SELECT sSYSSTOCK" & strType & " AS ID, s" & strType & "CODE as Code, s" & strType & "DESCRIPTION AS Description" & " FROM agSTOCK" & strType & " ORDER BY s" & strType & "CODE"
-        iTempID = ShowLookupGrid(myDad, strSQL, lType, "Code", "ID", True)
+        iTempID = ShowLookupGrid(myDad, strSQL, sender, "Code", "ID", True)
 
         If iTempID <> 0 Then
 

@@ -279,7 +279,7 @@ Partial Public Class frmStockRecordsBAK
         Dim rtnCmd As OleDb.OleDbCommand
         Dim objValue As String
 
-        SYSID = s3GBCode.ShowLookupGrid(myDad, "SELECT sSYSSTOCK" & strType & " AS ID, s" & strType & "CODE as Code, s" & strType & "DESCRIPTION AS Description FROM agSTOCK" & strType & " ORDER BY s" & strType & "CODE", lType, "Code", "ID", True)
+        SYSID = s3GBCode.ShowLookupGrid(myDad, "SELECT sSYSSTOCK" & strType & " AS ID, s" & strType & "CODE as Code, s" & strType & "DESCRIPTION AS Description FROM agSTOCK" & strType & " ORDER BY s" & strType & "CODE", sender, "Code", "ID", True)
         ' Zero means the lookup was cancelled, so nothing is written or redisplayed.
         If SYSID <> 0 Then
             Try
