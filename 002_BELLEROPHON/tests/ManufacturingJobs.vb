@@ -632,6 +632,30 @@ Public Class ManufacturingJobs
         Assert.Equal({"LEG-1 Gloss White", "LEG-3 Gloss White", "LEG-4 Gloss White"}, FixtureOrdersIn(f.lviewFactOrders))
     End Sub
 
+    ' Its Remove Item and Demand, on a batched order's line of two base units (two panels and a door
+    ' each), takes the line off and releases its parts' allocation: four panels and two doors.
+    <Fact>
+    Public Sub FactoryOrdersShopFloorRemovesALineAndItsPartsDemand()
+        ' (a live batched order in White due tomorrow, as Sales Orders and Process Lists leave it, by
+        ' SQL as below)
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT, EXPLODED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            900841, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 4, "LEG-9", "False", "True")
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900841, 900841, white, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900841, 900841, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900842, 900841, Id("BU600"), 2, white)
+        Dim allocated = Function(part As String) CInt(Rows("SELECT l.sALLOCATED FROM s3STOCKLEVELS l INNER JOIN s3STOCKCOLOURS c ON l.sCOLOURID = c.SYSID WHERE c.sSTOCKID = ? AND c.sCOLOURID = ?", Id(part), white).Single())
+        Dim before = {allocated("PN600"), allocated("DR600")}
+        Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO900841").Selected = True
+        s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
+        f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(14).Text = "900842").Selected = True
+        Assert.Equal("Are you sure?", s.Saying(Sub() f.RemoveItemAndDemandToolStripMenuItem.PerformClick()).First())
+        Assert.Empty(Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE SYSID = ?", 900842))
+        Assert.Equal({4, 2}, {before(0) - allocated("PN600"), before(1) - allocated("DR600")})
+    End Sub
+
     ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
     ' printer on this machine, tries the default one and says it could not print.
     <Theory>

@@ -363,6 +363,27 @@ Public Class StockJobs
         Assert.Equal({"720", "560", "18"}, Enumerable.Range(0, 3).Select(Function(k) Convert.ToString(r.Fields(k).Value)))
     End Sub
 
+    ' Stock Records' Structure tab: an edge code picked for a side shows on that side's label; the
+    ' item's sub-type label keeps its text. (Edge codes are reference data no screen enters.)
+    <Fact>
+    Public Sub StockRecordsShowsAnEdgeCodeOnItsSideLabel()
+        s.Sql("INSERT INTO agSTOCKEDGE (sSYSSTOCKEDGE, sEDGECODE, sEDGEDESCRIPTION) VALUES (?, ?, ?)", 931501, "ABS2", "ABS edge 2mm")
+        Dim f = Session.Find(Of frmStockRecords)(s.OpenFresh(Stock, "Stock Records"))
+        Assert.Empty(s.Clicking(f.btEdit))
+        f.tbNewItem.Text = "EDGE720"
+        s.Clicking(f.btAddNewItem)
+        f.tbCode.Text = "EDGE720"
+        Assert.Empty(s.Clicking(f.bCodeSearch))
+        Dim subType = f.lType.Text
+        Session.Reveal(f.lbl_EDGE_1)
+        s.WithDialog(Of frmGridPicker)(Sub() Session.Invoke(f.lbl_EDGE_1, "OnClick", EventArgs.Empty),
+                                       Sub(d)
+                                           d.GridViewPick.FocusedRowHandle = Enumerable.Range(0, d.GridViewPick.RowCount).Single(Function(r) CStr(d.GridViewPick.GetRowCellValue(r, "Code")) = "ABS2")
+                                           d.btnOK.PerformClick()
+                                       End Sub)
+        Assert.Equal({"ABS2", subType}, {f.lbl_EDGE_1.Text, f.lType.Text})
+    End Sub
+
     ' Stock Records' Costing tab costs an item from its bill of materials: two of a bought-in part
     ' whose range costs 8 make the item's colour cost 16, on average costing.
     <Fact>
