@@ -201,10 +201,12 @@ Partial Public Class frmPONew
                     End Try
 
                     'Now update IT ALL again - Bit easier than deciding what changed and what hasn't
-                    'First delete all the POs items
+                    'First delete all the POs items (in one transaction with their re-insert, so a failed insert keeps them)
+                    Dim myPOTrans As OleDbTransaction = myDadPOrders.myOleConnection.BeginTransaction()
                     mySQL = "DELETE FROM s3POLINE WHERE pPONO='" & lblOrderNo.Text & "'"
                     myCmd.CommandText = mySQL
                     myCmd.Connection = myDadPOrders.myOleConnection
+                    myCmd.Transaction = myPOTrans
                     myCmd.ExecuteScalar()
                     'Get Currency and Exchange Rate based on Suppliers Currency - passed in as the SYSCURR - get rate from FX Table
                     mySYSCURR = s3GBCode.GetID("SYSCURRENCIES", "s3SUPPLIERS", "SYSID=" & arrSUPPNAME(cboxSuppName.SelectedIndex).SYSID.ToString, myDad)
@@ -283,12 +285,15 @@ Partial Public Class frmPONew
                             myCmd.Connection = myDadPOrders.myOleConnection
                             myCmd.ExecuteScalar()
                         Next
+                        myPOTrans.Commit()
+                        myPOTrans = Nothing
                         'Order has been saved
                         If lblStatus.Text = "AUTHORISED" Then
                             GetBuyersDetails()
                         End If
                         cMsgBoxOK("Ok", "Purchase Order No " & lblOrderNo.Text & " has been Updated.", "Update Confirmed")
                     Catch ex As Exception
+                        If myPOTrans IsNot Nothing Then myPOTrans.Rollback()
                         cMsgBoxOK("Ok", "Error Updating P.O. Item Details.", "Error")
                     End Try
 
