@@ -202,9 +202,10 @@ Private Structure Edgeinfo
     End Function
     ''' <summary>
     ''' The helper calls inside the string concatenation run while the query is built. So the
-    ''' description and structure rows are inserted before the master row that refers to them.
+    ''' description and structure rows are inserted before the master row that refers to them. The
+    ''' range, supplier and level rows of the options chosen follow it.
     ''' </summary>
-    Private Sub AddStock(ByVal sCode As String, ByVal sDesc As String)
+    Private Sub AddStock(ByVal sCode As String, ByVal sDesc As String, ByVal r As DataGridViewRow)
         btnAddProds.Enabled = False
         Cursor.Current = Cursors.WaitCursor
         'The Following Information Needs to be added to the database...
@@ -229,6 +230,7 @@ Private Structure Edgeinfo
 
         'BOM
         ADDBOM(myNewStock, myNewStock)
+        ADDRANGE(myNewStock, r)
         btnAddProds.Enabled = True
         Cursor.Current = Cursors.Default
     End Sub
@@ -394,6 +396,56 @@ Private Structure Edgeinfo
             oCmd.ExecuteScalar()
         Catch ex As Exception
 
+        End Try
+    End Sub
+    ''' <summary>
+    ''' For each range named 'NOT REQUIRED' (the range a new item is given), adds the costing row (the
+    ''' chosen price of the file's row as the list price, uplifted where ticked, and the lead time),
+    ''' the chosen supplier as its default with the file's prices and the quantities, and the range's
+    ''' max and min levels.
+    ''' </summary>
+    Private Sub ADDRANGE(ByVal MainCode As Long, ByVal r As DataGridViewRow)
+        Dim oCmd As New OleDb.OleDbCommand
+        Dim rsRange As New ADODB.Recordset
+        Dim dRetail As Double = Val(Convert.ToString(r.Cells(2).Value))
+        Dim dComm As Double = Val(Convert.ToString(r.Cells(3).Value))
+        Dim dList As Double = If(rbRet.Checked, dRetail, dComm)
+        If cbUplift.Checked Then dList = dList * (1 + nListPer.Value / 100)
+        Dim sSupp As String = GetSYSIDfromTEXT("s3SUPPLIERS", "sCOMPANYNAME", cbSupplier.Text).ToString
+        oCmd.Connection = myDad.myOleConnection
+        rsRange.Open("SELECT SYSID FROM s3RANGES where rRANGENAME='NOT REQUIRED'", myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
+        Try
+            Do Until rsRange.EOF
+                Dim sRange As String = rsRange.Fields("SYSID").Value.ToString
+                Dim sCostID As String = GetNewSeed(myDad).ToString
+                oCmd.CommandText = "INSERT INTO s3STOCKRANGECOSTING (SYSID,sSTOCKID,sRANGEID,sLISTPRICE,sLEADTIME) VALUES (" & sCostID & "," & MainCode.ToString & "," & sRange & ",?,?)"
+                oCmd.Parameters.Clear()
+                oCmd.Parameters.AddWithValue("?", dList)
+                oCmd.Parameters.AddWithValue("?", Val(txtLeadTime.Text))
+                oCmd.ExecuteScalar()
+                oCmd.CommandText = "INSERT INTO s3STOCKSUPPS (SYSID,sSUPPID,sRANGEID,sSTOCKID,sDEFAULT) VALUES (" & GetNewSeed(myDad).ToString & "," & sSupp & "," & sRange & "," & MainCode.ToString & ",'True')"
+                oCmd.Parameters.Clear()
+                oCmd.ExecuteScalar()
+                oCmd.CommandText = "INSERT INTO s3STOCKSUPPLIERS (SYSID,sSUPPLIERID,sSUPPCODE,sSUPPDESC,sRETAILCOST,sCOMMCOST,sLEADTIME,sDATEOFCOST,sRANGECOSTID,sMINORDQTY,sPACKSIZE,sPACKTYPE,sREQQTY) VALUES (" & GetNewSeed(myDad).ToString & "," & sSupp & ",?,?,?,?,?,'" & Format(Now, "MM/dd/yyyy") & "'," & sCostID & ",?,?,0,?)"
+                oCmd.Parameters.Clear()
+                oCmd.Parameters.AddWithValue("?", RemoveComma(CheckString(Convert.ToString(r.Cells(0).Value))))
+                oCmd.Parameters.AddWithValue("?", RemoveComma(CheckString(Convert.ToString(r.Cells(1).Value))))
+                oCmd.Parameters.AddWithValue("?", dRetail)
+                oCmd.Parameters.AddWithValue("?", dComm)
+                oCmd.Parameters.AddWithValue("?", Val(txtLeadTime.Text))
+                oCmd.Parameters.AddWithValue("?", Val(txtMinOrdQty.Text))
+                oCmd.Parameters.AddWithValue("?", Val(txtPackSize.Text))
+                oCmd.Parameters.AddWithValue("?", Val(txtReqQty.Text))
+                oCmd.ExecuteScalar()
+                oCmd.CommandText = "INSERT INTO s3STOCKRANGELEVELS (SYSID,sSTOCKID,sRANGEID,sCURRENT,sALLOCATED,sMAX,sMIN,sONORDER,sUNALLOCATED) VALUES (" & GetNewSeed(myDad).ToString & "," & MainCode.ToString & "," & sRange & ",0,0,?,?,0,0)"
+                oCmd.Parameters.Clear()
+                oCmd.Parameters.AddWithValue("?", Val(txtMax.Text))
+                oCmd.Parameters.AddWithValue("?", Val(txtMin.Text))
+                oCmd.ExecuteScalar()
+                rsRange.MoveNext()
+            Loop
+        Finally
+            rsRange.Close()
         End Try
     End Sub
     Private Sub cbSupplier_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSupplier.DropDown
@@ -581,7 +633,7 @@ Private Structure Edgeinfo
                         'See if it already exists...
                         If CheckExists(sCode) = False Then
                             Try
-                                AddStock(sCode, sDesc)
+                                AddStock(sCode, sDesc, r)
                                 iAdd = iAdd + 1
                             Catch ex As Exception
                                 iErr = iErr + 1
