@@ -617,6 +617,55 @@ Public Class StockJobs
         IO.File.Delete(file)
     End Sub
 
+    ' Import Products (the older Supplier Stock Import of the Stock menu, placed as its button places
+    ' it): a file's new code is added with the supplier, quantities, levels and lead time chosen, its
+    ' commercial price uplifted by 50% as the list price, on the range a new item is given ('NOT
+    ' REQUIRED', entered through Ranges and taken away again after).
+    <Fact>
+    Public Sub ImportProductsAddsACodeWithTheChosenSupplierAndPrices()
+        Dim supplierId = Supplier("IMP05", "Import Five")
+        Dim t = Session.Find(Of frmStockTypes)(s.OpenFresh(Stock, "Stock Types"))
+        t.txtCode.Text = "592"
+        t.txtDesc.Text = "Imported knobs"
+        Assert.Empty(s.Saying(Sub() t.btnAddNew.PerformClick()))
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
+        r.txtRangeName.Text = "NOT REQUIRED"
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs import products " & Guid.NewGuid().ToString("N") & ".csv")
+        Try
+            IO.File.WriteAllLines(file, {"KNOB505,Knob 505,10.00,8.00"})
+            Dim f As New frmImportProds With {.TopLevel = False, .Dock = DockStyle.Fill, .Visible = True, .myDad = s.Main, .myMum = s.Main}
+            Dim page As New DevExpress.XtraTab.XtraTabPage With {.Text = "Supplier Stock Import"}
+            s.Boxes.Run(Sub()
+                            page.Controls.Add(f)
+                            s.Main.xtcMain.TabPages.Add(page)
+                            s.Main.xtcMain.SelectedTabPage = page
+                        End Sub)
+            s.WithFile("Open", file, Sub() Session.Click(f.btnChooseFile))
+            s.Boxes.Run(Sub() Session.Invoke(f.cbSupplier, "OnDropDown", EventArgs.Empty))
+            f.cbSupplier.SelectedItem = "Import Five"
+            Assert.Empty(s.PickingRow("592", Sub() Session.Click(f.btnLUProdType)))
+            f.txtMinOrdQty.Text = "2" : f.txtPackSize.Text = "5" : f.txtReqQty.Text = "3"
+            f.txtMax.Text = "40" : f.txtMin.Text = "4" : f.txtLeadTime.Text = "7"
+            f.rbCom.Checked = True : f.cbUplift.Checked = True : f.nListPer.Value = 50
+            Dim said = s.Saying(Sub() Session.Click(f.btnAddProds))
+            Assert.Equal("Are you sure you want to Add/Update the Stock based on your options?", said.First())
+            Assert.Contains("Codes Added: 1", said.Last())
+            Dim id = s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "KNOB505")
+            Assert.Equal("12", s.Scalar("SELECT sLISTPRICE FROM s3STOCKRANGECOSTING WHERE sSTOCKID = ? AND sRANGEID = ?", id, RangeId("NOT REQUIRED")))
+            Assert.Equal(supplierId, s.Scalar("SELECT sSUPPID FROM s3STOCKSUPPS WHERE sSTOCKID = ?", id))
+            Dim c = s.Sql("SELECT sRETAILCOST, sCOMMCOST, sMINORDQTY, sPACKSIZE, sREQQTY, sLEADTIME FROM s3STOCKSUPPLIERS WHERE sSUPPLIERID = ?", supplierId)
+            Assert.Equal({"10", "8", "2", "5", "3", "7"}, Enumerable.Range(0, 6).Select(Function(i) CStr(c.Fields(i).Value)))
+            Dim l = s.Sql("SELECT sMAX, sMIN FROM s3STOCKRANGELEVELS WHERE sSTOCKID = ?", id)
+            Assert.Equal({"40", "4"}, Enumerable.Range(0, 2).Select(Function(i) CStr(l.Fields(i).Value)))
+        Finally
+            s.Sql("DELETE FROM s3RANGES WHERE rRANGENAME = ?", "NOT REQUIRED")
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
     ' Goods In: a delivery note of a supplier is made, the purchase order it brings is linked to it,
     ' and its line is booked in: 4 of the 6 first, with the reason the rest is short, then the other
     ' 2: the order line is received, the order closed, the item's range gains the stock it had on
@@ -902,6 +951,27 @@ Public Class StockJobs
         f.cboxEmpName.SelectedIndex = 0
         Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
         SavedPurchaseOrder(f, "KNB-2", Today.AddDays(1))
+    End Sub
+
+    ' New/Amend PO's: an amended order of two lines whose update cannot write its second line again
+    ' (a date cell of the line that is no date) keeps both lines it had.
+    <Fact>
+    Public Sub NewAmendPOsKeepsAnOrdersLinesWhenItsUpdateFails()
+        StockItemWithARange(591, "CLIP5", "Clip")
+        Supplier("CLS", "Clip Supplies")
+        StockSupplier("CLIP5", "Clip", "Clip Supplies", "CL-5", "Clip 5", "1", "1")
+        Dim f = KeyedPurchaseOrderLine("Clip Supplies", "CLIP5", 1)
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        f.txtCode.Text = "CLIP5" : f.txtQty.Text = "2" : f.txtCostCentre.Text = "GEN" : f.txtAccCode.Text = "4000"
+        f.cboxEmpName.SelectedIndex = 0
+        Assert.Empty(s.Saying(Sub() f.btnAddItem.PerformClick()))
+        Dim no = SavedPurchaseOrder(f, "CLS-1", Today.AddDays(1))
+        f.txtAmendPO.Text = no
+        Assert.Equal({"All current P.O. information will be cleared. Continue?"}, s.Saying(Sub() f.btnAmend.PerformClick()))
+        f.lviewItems.Items(1).SubItems(20).Text = "no date"
+        Assert.Contains("Error Updating P.O. Item Details.", s.Saying(Sub() f.btnUpdatePO.PerformClick()))
+        Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3POLINE WHERE pPONO = ?", no))
     End Sub
 
     ' Route Maintenance adds a route type to the default machine group and lists it; a route type
