@@ -80,7 +80,12 @@ Namespace SqlServerStandIn
             Dim db As String = Nothing
             ' a batch that starts with a procedure's name, alone or with its values, runs it, as EXEC name does
             If Regex.IsMatch(sql, "^\s*[\w.\[\]]+([\s;]*$|\s+N?['?@])") AndAlso Not Regex.IsMatch(sql, "^\s*(COMMIT|ROLLBACK|BEGIN|END|CHECKPOINT|SHUTDOWN|RECONFIGURE|GO|WHILE|" & Stmts.Trim().Replace(" ", "|") & ")\b", RegexOptions.IgnoreCase) Then sql = "EXEC " & sql
-            Dim text = Translate(sql, db, If(Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'|\d:\d{2}:\d{2}:\d{1,3}\s*([AP]M\s*)?'", RegexOptions.IgnoreCase), Dates(conn), Nothing))
+            ' a time alone passed as text goes in as a literal, so that it meets a datetime column as SQL Server reads it
+            Dim times As New Dictionary(Of Integer, String)
+            For k = 0 To If(values Is Nothing, 0, values.Count) - 1
+                If TypeOf values(k) Is String AndAlso Regex.IsMatch(CStr(values(k)), "^\s*\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AP]M)?\s*$", RegexOptions.IgnoreCase) Then times(k + 1) = CStr(values(k))
+            Next
+            Dim text = Translate(sql, db, If(times.Count > 0 OrElse Regex.IsMatch(sql, "'(\s*\d{1,2}:\d{2}[^']*)?'|\d:\d{2}:\d{2}:\d{1,3}\s*([AP]M\s*)?'", RegexOptions.IgnoreCase), Dates(conn), Nothing), times)
             If db IsNot Nothing Then conn.ChangeDatabase(db)
             If Regex.IsMatch(sql, "\b(CREATE|ALTER)\s+(TABLE|VIEW|PROC|PROCEDURE)\b", Opt) Then
                 Record(conn, Declared(Tokens(sql)))
@@ -93,6 +98,9 @@ Namespace SqlServerStandIn
             Dim cmd As New NpgsqlCommand(text, conn)
             If timeout > 0 Then cmd.CommandTimeout = timeout
             If values IsNot Nothing Then Bind(cmd, values)
+            For Each k In times.Keys
+                cmd.Parameters.RemoveAt("p" & k)
+            Next
             Return cmd
         End Function
 
@@ -130,9 +138,10 @@ Namespace SqlServerStandIn
             End Select
         End Function
 
-        ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ...; a leading USE db is taken off into useDb.
-        ' dates (see Dates) lets '', a time alone and hh:mm:ss:mmm meet a datetime column as in SQL Server (see Dated).
-        Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing) As String
+        ' T-SQL to PostgreSQL. ? becomes @p1, @p2, ... (the nth, where times holds n, that literal time); a leading USE db
+        ' is taken off into useDb. dates (see Dates) lets '', a time alone and hh:mm:ss:mmm meet a datetime column as in
+        ' SQL Server (see Dated).
+        Public Shared Function Translate(sql As String, ByRef useDb As String, Optional dates As Dictionary(Of String, List(Of String)) = Nothing, Optional times As Dictionary(Of Integer, String) = Nothing) As String
             ' CREATE LOGIN [name] WITH PASSWORD = 'p', ... (ALTER LOGIN too): the role "name", spelt as given, that logs in with p
             Dim login = Regex.Match(sql, "^\s*(CREATE|ALTER)\s+LOGIN\s+\[((?:[^\]]|\]\])*)\]\s+WITH\s+PASSWORD\s*=\s*('(?:[^']|'')*')", RegexOptions.IgnoreCase)
             If login.Success Then sql = login.Groups(1).Value & " ROLE """ & login.Groups(2).Value.Replace("]]", "]").Replace("""", """""") & """ LOGIN PASSWORD " & login.Groups(3).Value
@@ -176,7 +185,12 @@ Namespace SqlServerStandIn
                     i = j
                 ElseIf c = "?"c Then
                     n += 1
-                    sb.Append("@p" & n)
+                    If times IsNot Nothing AndAlso times.ContainsKey(n) Then
+                        sb.Append(ChrW(1) & lits.Count & ChrW(2))
+                        lits.Add("'" & times(n) & "'")
+                    Else
+                        sb.Append("@p" & n)
+                    End If
                     i += 1
                 Else
                     sb.Append(c)
