@@ -953,8 +953,8 @@ Public Class StockJobs
         SavedPurchaseOrder(f, "KNB-2", Today.AddDays(1))
     End Sub
 
-    ' New/Amend PO's: an amended order of two lines whose update cannot write its second line again
-    ' (a date cell of the line that is no date) keeps both lines it had.
+    ' New/Amend PO's: an amended order of two lines is updated as it stands; an update that cannot write
+    ' its second line again (a date cell of the line that is no date) keeps both lines it had.
     <Fact>
     Public Sub NewAmendPOsKeepsAnOrdersLinesWhenItsUpdateFails()
         StockItemWithARange(591, "CLIP5", "Clip")
@@ -969,6 +969,7 @@ Public Class StockJobs
         Dim no = SavedPurchaseOrder(f, "CLS-1", Today.AddDays(1))
         f.txtAmendPO.Text = no
         Assert.Equal({"All current P.O. information will be cleared. Continue?"}, s.Saying(Sub() f.btnAmend.PerformClick()))
+        Assert.Contains("Purchase Order No " & no & " has been Updated.", s.Saying(Sub() f.btnUpdatePO.PerformClick()))
         f.lviewItems.Items(1).SubItems(20).Text = "no date"
         Assert.Contains("Error Updating P.O. Item Details.", s.Saying(Sub() f.btnUpdatePO.PerformClick()))
         Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM s3POLINE WHERE pPONO = ?", no))
