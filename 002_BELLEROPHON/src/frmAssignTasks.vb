@@ -328,7 +328,7 @@ Public Class frmAssignTasks
     ''' <summary>
     ''' roleName comes from the chosen list text, and its ID is found by name in agjobroles.
     ''' </summary>
-    Private Sub lbRoles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBoxControl6.Click, ListBoxControl6.SelectedIndexChanged
+    Private Sub lbRoles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBoxControl6.SelectedIndexChanged
 
         roleName = ListBoxControl6.SelectedValue
         'so we need to take the customer role id
