@@ -302,6 +302,7 @@ Public Class frmAlertAdmin
                     Me.memAlertDetails.Text &= Environment.NewLine & "Notes: " & rs.Fields("sNotes").Value
                     Me.memAlertDetails.Text &= Environment.NewLine & "Assign To: " & rs.Fields("Forename").Value & " " & rs.Fields("Surname").Value
                     taskCompletionDate = rs.Fields("startDate").Value
+                    SchedulerControl1.GoToDate(taskCompletionDate)
                     rs.Close()
                     Me.btnViewAlert.Visible = True
                     Me.btnDelAlert.Visible = True
