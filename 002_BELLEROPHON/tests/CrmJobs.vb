@@ -206,6 +206,27 @@ Public Class CrmJobs
         Assert.Equal("You are currently viewing the alerts of Task Co" & Environment.NewLine & "There are 1 in the calender.", c.lblMessage.Text)
     End Sub
 
+    ' Assign Task, No to the customer's own role, then a click on another role in the list: the
+    ' role's rota gives the task to the first member of staff on it and moves on by one only.
+    <Fact>
+    Public Sub AssignTaskToAListedRoleTakesTheNextOnItsRota()
+        Dim f = NewCustomer("Rota Co", "Trade")
+        AssignRole(f)
+        ' (a second customer role, whose rota is System Administrator, then System Alerts)
+        s.Sql("INSERT INTO agJobRoles (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, 'Customer')", 991801, "Rota Role")
+        s.Sql("INSERT INTO agCUSTSTAFFDEFAULT (SYSID, iCUSTID, iROLEID, STAFFID, ESCSTAFFID, iCUSTTYPE, sAREA, assignment) VALUES (?, 0, ?, 1, 1, 0, '', 1), (?, 0, ?, 2, 1, 0, '', 2)", 991802, 991801, 991803, 991801)
+        Dim no As New MessageBoxes(2)
+        no.Run(Sub() f.btnAssTasks.PerformClick())
+        Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
+        s.Boxes.Run(Sub()
+                        a.ListBoxControl6.SelectedItem = "Rota Role"
+                        Session.Click(a.ListBoxControl6)
+                    End Sub)
+        Assert.Equal("System Administrator", a.staffname)
+        Assert.Equal("2", s.Scalar("SELECT assignment FROM agCUSTSTAFFDEFAULT WHERE SYSID = ?", 991803))
+        f.tcCustomers.SelectedTab = f.tpCustDetails
+    End Sub
+
     ' Assign Task on a customer with no role asks for a role first; once it has one, Cancel on the
     ' Assign Task page closes the page.
     <Fact>
