@@ -643,17 +643,29 @@ Public Class ManufacturingJobs
         s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900841, 900841, white, Today.AddDays(1).ToString("MM/dd/yyyy"))
         s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900841, 900841, 1, 3)
         s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS) VALUES (?, ?, ?, ?, ?)", 900842, 900841, Id("BU600"), 2, white)
-        Dim allocated = Function(part As String) CInt(Rows("SELECT l.sALLOCATED FROM s3STOCKLEVELS l INNER JOIN s3STOCKCOLOURS c ON l.sCOLOURID = c.SYSID WHERE c.sSTOCKID = ? AND c.sCOLOURID = ?", Id(part), white).Single())
-        Dim before = {allocated("PN600"), allocated("DR600")}
-        Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
-        f.dtpTo.Value = Today.AddDays(30)
-        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
-        f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO900841").Selected = True
-        s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
-        f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(14).Text = "900842").Selected = True
-        Assert.Equal("Are you sure?", s.Saying(Sub() f.RemoveItemAndDemandToolStripMenuItem.PerformClick()).First())
-        Assert.Empty(Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE SYSID = ?", 900842))
-        Assert.Equal({4, 2}, {before(0) - allocated("PN600"), before(1) - allocated("DR600")})
+        ' (its parts' allocation, as taking the order live made it)
+        For Each p In {"PN600", "DR600"}
+            s.Sql("UPDATE s3STOCKLEVELS SET sALLOCATED = sALLOCATED + ? WHERE sCOLOURID = (SELECT SYSID FROM s3STOCKCOLOURS WHERE sSTOCKID = ? AND sCOLOURID = ?)", If(p = "PN600", 4, 2), Id(p), white)
+        Next
+        Try
+            Dim allocated = Function(part As String) CInt(Rows("SELECT l.sALLOCATED FROM s3STOCKLEVELS l INNER JOIN s3STOCKCOLOURS c ON l.sCOLOURID = c.SYSID WHERE c.sSTOCKID = ? AND c.sCOLOURID = ?", Id(part), white).Single())
+            Dim before = {allocated("PN600"), allocated("DR600")}
+            Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+            f.dtpTo.Value = Today.AddDays(30)
+            s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+            f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO900841").Selected = True
+            s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
+            f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(14).Text = "900842").Selected = True
+            Assert.Equal("Are you sure?", s.Saying(Sub() f.RemoveItemAndDemandToolStripMenuItem.PerformClick()).First())
+            Assert.Empty(Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE SYSID = ?", 900842))
+            Assert.Equal({4, 2}, {before(0) - allocated("PN600"), before(1) - allocated("DR600")})
+        Finally
+            ' (the order taken away again)
+            s.Sql("DELETE FROM s3ORDERDETAIL WHERE sORDERID = ?", 900841)
+            s.Sql("DELETE FROM s3ORDERTYPE WHERE sORDID = ?", 900841)
+            s.Sql("DELETE FROM s3ORDERINFO WHERE sORDERID = ?", 900841)
+            s.Sql("DELETE FROM s3ORDERS WHERE SYSID = ?", 900841)
+        End Try
     End Sub
 
     ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
