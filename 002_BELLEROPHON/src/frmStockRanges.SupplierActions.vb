@@ -26,7 +26,6 @@ Partial Public Class frmStockRanges
             Dim objOurRecordset3 As ADODB.Recordset
             Dim objOurCMD As OleDb.OleDbCommand
             Dim objOurRangeCMD As OleDb.OleDbCommand
-            Dim objOurTrans As OleDb.OleDbTransaction = Nothing
             Dim strSYSID As String
             Dim strSuppsSYSID As String
             Dim strSuppliersSYSID As String
@@ -54,10 +53,6 @@ Partial Public Class frmStockRanges
                     Try
                         If objOurRangeRecordset.RecordCount > 0 Then
                             objOurRangeRecordset.MoveFirst()
-                            ' Every row is copied in one transaction, so a failed insert leaves none of them.
-                            objOurTrans = myDad.myOleConnection.BeginTransaction()
-                            objOurCMD.Transaction = objOurTrans
-                            objOurRangeCMD.Transaction = objOurTrans
                             Do While objOurRangeRecordset.EOF = False
                                 'Have We Got the Range ID Already?
                                 strSQL = "SELECT * FROM s3STOCKRANGECOSTING WHERE sSTOCKID=" & frmStock.recordID.ToString & " AND sRANGEID=" & objOurRangeRecordset.Fields("sRANGEID").Value.ToString()
@@ -150,8 +145,6 @@ Partial Public Class frmStockRanges
                                 objOurRecordset3.Close()
                                 objOurRangeRecordset.MoveNext()
                             Loop
-                            objOurTrans.Commit()
-                            objOurTrans = Nothing
 
                             Call updatePage(CType(frmStock.recordID, Long))
 
@@ -165,7 +158,6 @@ Partial Public Class frmStockRanges
                             s3GBCode.cMsgBoxOK("Ok", "The Product Code '" & Me.TextEdit1.Text & "' does not exist. Operation Aborted.", "Invalid Product Code", False, False)
                         End If
                     Catch objError
-                        If objOurTrans IsNot Nothing Then objOurTrans.Rollback()
                         If objOurRecordset.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset.Close()
                         If objOurRecordset2.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset2.Close()
                         If objOurRecordset3.State = ADODB.ObjectStateEnum.adStateOpen Then objOurRecordset3.Close()
