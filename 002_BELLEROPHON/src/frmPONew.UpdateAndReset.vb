@@ -220,7 +220,7 @@ Partial Public Class frmPONew
                         'Loop through and insert the items into the POLINE table
                         For x = 0 To lviewItems.Items.Count - 1
                             'Get New SYSID from Seed Table
-                            myNewSeed = s3GBCode.GetNewSeed(myDad)
+                            myNewSeed = s3GBCode.GetNewSeed(myDad, myPOTrans)
                             myST_SUPPNAME = CLng(myNewSeed.ToString)
                             mySQL = "INSERT INTO s3POLINE"
                             mySQL &= " (SYSID,pPONO,pCODE,pQTY,pDESC,pOURCODE,pNEWORREP,pINTOREXT,pVATABLE,"

@@ -128,7 +128,10 @@ Partial Module s3GBCode
 
     End Sub
 
-    Function GetNewSeed(ByRef myMain As frmBellerophon) As Long
+    ''' <summary>
+    ''' myTrans is the transaction pending on myMain's OleDb connection, where a caller holds one.
+    ''' </summary>
+    Function GetNewSeed(ByRef myMain As frmBellerophon, Optional ByVal myTrans As OleDbTransaction = Nothing) As Long
         Dim myCMD As OleDbCommand
         Dim tmpSeed As Integer = 0
         Dim sSQL As String
@@ -141,11 +144,13 @@ Partial Module s3GBCode
 
         sSQL = "INSERT INTO s3Seed (sIDDate,sIDTime) VALUES ('" & bdate & "','" & btime & "');SELECT @@IDENTITY from s3Seed"
         myCMD = New OleDbCommand(sSQL, myMain.myOleConnection)
+        myCMD.Transaction = myTrans
 
         tmpSeed = myCMD.ExecuteScalar
 
         sSQL = "DELETE FROM s3Seed where sSeed=" & (tmpSeed - 1).ToString
         myCmd2 = New OleDbCommand(sSQL, myMain.myOleConnection)
+        myCmd2.Transaction = myTrans
         myCmd2.ExecuteScalar()
 
         Return tmpSeed
