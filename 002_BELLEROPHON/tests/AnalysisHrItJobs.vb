@@ -852,18 +852,28 @@ Public Class HrJobs
         Assert.Equal(pages, staff.tabStaff.TabPages.Count)
     End Sub
 
-    ' A member's stored week with Thursday hours (and no Monday), as the schedule's Save writes it,
-    ' opens with Thursday ticked and its times, and Monday not ticked.
+    ' A member's week saved on their Staff View's schedule with Thursday hours (and no Monday)
+    ' opens again with Thursday ticked and its times, and Monday not ticked.
     <Fact>
     Public Sub StaffViewShowsAStoredThursday()
-        Dim id = NewStaff("Thea", "Thursday").myStaffID
-        s.Sql("UPDATE agHRSTAFFHOURS SET dMONSTART = NULL, dTHUSTART = ?, dTHULUNCHSTART = ?, dTHULUNCHFIN = ?, dTHUFIN = ? WHERE sSTAFFID = ?",
-              "01/01/1900 09:00:00", "01/01/1900 12:00:00", "01/01/1900 13:00:00", "01/01/1900 17:00:00", id)
+        NewStaff("Thea", "Thursday")
         Dim staff As frmHRStaff = Nothing
         Dim cal = StaffList(staff)
         Choose(cal, "Thea Thursday")
         Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
         Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        d.tabStaffDetail.SelectedTabPage = d.tabpageJobRole
+        d.XtraTabControl2.SelectedTabPage = d.tabPageSchedule
+        d.chkMonday.Checked = False
+        d.chkThursday.Checked = True
+        d.timeStartThursday.Text = "09:00"
+        d.timeFinThursday.Text = "17:00"
+        d.timeLunchStartThursday.Text = "12:00"
+        d.timeLunchFinThursday.Text = "13:00"
+        Assert.Equal({"Save Successful"}, s.Saying(Sub() d.bttnSchedSave.PerformClick()))
+        Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
+        Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
+        d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
         Assert.True(d.chkThursday.Checked)
         Assert.False(d.chkMonday.Checked)
         Assert.Equal("17:00", d.timeFinThursday.Time.ToString("HH:mm"))
