@@ -210,11 +210,31 @@ Public Class CrmJobs
     ' role's rota gives the task to the first member of staff on it and moves on by one only.
     <Fact>
     Public Sub AssignTaskToAListedRoleTakesTheNextOnItsRota()
+        ' (a second customer role on Staff/Users' Job Roles page, and on its Customer Roles page a second
+        ' turn on its rota, for End Users; the rota's order, which no screen sets, by SQL)
+        Dim m = s.SysMenu()
+        Dim staff = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 1)
+        Dim roles = Session.Find(Of frmStaffRole)(staff.xtcStaffNew.TabPages(1))
+        roles.txtCustRole.Text = "Rota Role"
+        roles.comboStaff.SelectedItem = "System Administrator"
+        roles.comboEscStaff.SelectedItem = "System Administrator"
+        roles.comboType.SelectedItem = "Customer"
+        s.Boxes.Run(Sub() Session.Click(roles.bttnAddRole))
+        m = s.SysMenu()
+        staff = s.Screen(Of frmStaffAndUser)(m, m.bbiStaff)
+        s.Boxes.Run(Sub() staff.xtcStaffNew.SelectedTabPageIndex = 2)
+        Dim r = Session.Find(Of frmCustRole)(staff.xtcStaffNew.TabPages(2))
+        r.gridviewStaffAll.FocusedRowHandle = Enumerable.Range(0, r.gridviewStaffAll.RowCount).Single(Function(i) CStr(r.gridviewStaffAll.GetRowCellValue(i, "Name")) = "System Administrator")
+        s.Boxes.Run(Sub() Session.Click(r.bttnEditRole))
+        r.cbRoles.SelectedItem = "Rota Role"
+        r.cbEscStaff.SelectedItem = "System Administrator"
+        r.lbCustType.SelectedItem = "End User"
+        s.Boxes.Run(Sub() Session.Click(r.bttnEditRole))
+        Dim role = s.Scalar("SELECT sysJobRoles FROM agJobRoles WHERE sJobRole = ?", "Rota Role")
+        s.Sql("UPDATE agCUSTSTAFFDEFAULT SET assignment = CASE iCUSTTYPE WHEN 0 THEN 1 ELSE 2 END WHERE iROLEID = ?", role)
         Dim f = NewCustomer("Rota Co", "Trade")
         AssignRole(f)
-        ' (a second customer role, whose rota is System Administrator, then System Alerts)
-        s.Sql("INSERT INTO agJobRoles (sysJobRoles, sJobRole, sTaskType) VALUES (?, ?, 'Customer')", 991801, "Rota Role")
-        s.Sql("INSERT INTO agCUSTSTAFFDEFAULT (SYSID, iCUSTID, iROLEID, STAFFID, ESCSTAFFID, iCUSTTYPE, sAREA, assignment) VALUES (?, 0, ?, 1, 1, 0, '', 1), (?, 0, ?, 2, 1, 0, '', 2)", 991802, 991801, 991803, 991801)
         Dim no As New MessageBoxes(2)
         no.Run(Sub() f.btnAssTasks.PerformClick())
         Dim a = Session.Find(Of frmAssignTasks)(f.tcCustomers.SelectedTab)
@@ -223,7 +243,7 @@ Public Class CrmJobs
                         Session.Click(a.ListBoxControl6)
                     End Sub)
         Assert.Equal("System Administrator", a.staffname)
-        Assert.Equal("2", s.Scalar("SELECT assignment FROM agCUSTSTAFFDEFAULT WHERE SYSID = ?", 991803))
+        Assert.Equal("2", s.Scalar("SELECT assignment FROM agCUSTSTAFFDEFAULT WHERE iROLEID = ? AND iCUSTTYPE <> 0", role))
         f.tcCustomers.SelectedTab = f.tpCustDetails
     End Sub
 
