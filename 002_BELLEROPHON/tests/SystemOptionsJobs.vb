@@ -103,14 +103,25 @@ Public Class SystemOptionsJobs
         Assert.False(s.Main.IsDisposed)
     End Sub
 
-    ' A user with a personal right to System Options (the rows the Security screen writes) whose
-    ' access level is empty: the check's error denies the screen, as its box says.
+    ' A user with a personal right to System Options (entered in User/Group Security's System
+    ' Button Maintenance) whose access level is empty (which no screen enters: Staff/Users and
+    ' Users take only a level from their list): the check's error denies the screen, as its box says.
     <Fact>
     Public Sub AnErrorCheckingAccessDeniesTheScreen()
-        s.Sql("INSERT INTO s3SECURITYMODULES (SYSID, mMODULENAME) VALUES (?, ?)", 957001, "Main")
-        s.Sql("INSERT INTO s3SECURITYFORMS (SYSID, mMODULEID, sSCREENNAME, sFORMNAME) VALUES (?, ?, ?, ?)", 957002, 957001, "Main", s.Main.Name)
-        s.Sql("INSERT INTO s3SECURITYBUTTONS (SYSID, fMODULEID, fFORMID, bBUTTONNAME, bBUTTONSYSNAME) VALUES (?, ?, ?, ?, ?)", 957003, 957001, 957002, "System Options", s.Main.ribcMain.Items(1).Name)
-        s.Sql("INSERT INTO s3SECURITYACCESS (SYSID, USERID, oOPTIONID) VALUES (?, ?, ?)", 957004, s.Main.UserId, 957003)
+        Dim m = s.SysMenu()
+        Dim f = s.Screen(Of frmUserSecurity)(m, m.bbiUserGroupSec)
+        s.Boxes.Run(Sub() f.bbiSysBtnMaint.PerformClick())
+        f.txtMod.Text = "Main"
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewMod))
+        f.txtScreenName.Text = "Main"
+        f.cboxFormName.Text = s.Main.Name
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewScreen))
+        f.txtBtnText.Text = "System Options"
+        f.cboxBtnName.Text = s.Main.ribcMain.Items(1).Name
+        s.Boxes.Run(Sub() Session.Click(f.btnAddNewBtn))
+        f.cboxUser.Text = "ADMIN"
+        s.Boxes.Run(Sub() Session.Click(f.btnAddToUser))
+        Assert.Equal("System Options", CStr(f.GridViewUserBtns.GetRowCellValue(0, "Button Text")))
         s.Sql("UPDATE s3USER SET ACCESSLEVEL = NULL WHERE SYSID = ?", s.Main.UserId)
         Try
             Dim n = s.Boxes.Said.Count
@@ -118,7 +129,7 @@ Public Class SystemOptionsJobs
             Assert.Equal({"There was an Error checking your Access Level. You have been automatically Denied Access. Contact I.T. for further Assistance."}, s.Boxes.Said.Skip(n))
         Finally
             s.Sql("UPDATE s3USER SET ACCESSLEVEL = 10 WHERE SYSID = ?", s.Main.UserId)
-            s.Sql("DELETE FROM s3SECURITYACCESS WHERE SYSID = ?", 957004)
+            s.Sql("DELETE FROM s3SECURITYACCESS WHERE USERID = ?", s.Main.UserId)
         End Try
     End Sub
 
