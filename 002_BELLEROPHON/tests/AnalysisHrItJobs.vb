@@ -872,8 +872,11 @@ Public Class HrJobs
         d.timeLunchFinThursday.Text = "13:00"
         Assert.Equal({"Save Successful"}, s.Saying(Sub() d.bttnSchedSave.PerformClick()))
         Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
+        cal = StaffList(staff)
+        Choose(cal, "Thea Thursday")
         Assert.Empty(s.Saying(Sub() cal.bttnStaffView.PerformClick()))
         d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Assert.Equal("Thea Thursday", staff.tabStaff.SelectedTabPage.Text)
         Assert.True(d.chkThursday.Checked)
         Assert.False(d.chkMonday.Checked)
         Assert.Equal("17:00", d.timeFinThursday.Time.ToString("HH:mm"))
