@@ -411,7 +411,7 @@ Private Structure Edgeinfo
         Dim dComm As Double = Val(Convert.ToString(r.Cells(3).Value))
         Dim dList As Double = If(rbRet.Checked, dRetail, dComm)
         If cbUplift.Checked Then dList = dList * (1 + nListPer.Value / 100)
-        Dim sSupp As String = GetSYSIDfromTEXT("s3SUPPLIERS", "sCOMPANYNAME", cbSupplier.Text).ToString
+        Dim sSupp As String = cbSYSSUP.Items(cbSupplier.SelectedIndex).ToString
         oCmd.Connection = myDad.myOleConnection
         rsRange.Open("SELECT SYSID FROM s3RANGES where rRANGENAME='NOT REQUIRED'", myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         Try
