@@ -1192,7 +1192,7 @@ Public Class HrJobs
     End Sub
 
     ' Time and Attendance's Staff Movements filters the movements by a department chosen in its list
-    ' (the dates cleared, so that only the department filters).
+    ' (the dates cleared and the whole day's times chosen, so that only the department filters).
     <Fact>
     Public Sub StaffMovementsFiltersByDepartment()
         Dim hr = Session.Find(Of frmHRMain)(s.OpenBehindGate("HR & Training", "HR"))
@@ -1201,6 +1201,8 @@ Public Class HrJobs
         Assert.Empty(s.Saying(Sub() t.tabAttend.SelectedTabPage = t.tabpageMovements))
         t.dateeditFrom.EditValue = Nothing
         t.dateeditTo.EditValue = Nothing
+        t.timeeditFrom.EditValue = "00:00:00"
+        t.timeeditTo.EditValue = "23:59:59"
         t.comboDepts.EditValue = "Administration"
         Assert.Empty(s.Saying(Sub() t.bttnFilter.PerformClick()))
     End Sub
