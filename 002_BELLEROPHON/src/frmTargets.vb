@@ -834,8 +834,9 @@ Public Class frmTargets
             sSQL = Mid(sSQL, 1, sSQL.Length - 3) & ") "
         End If
 
-        If bStat Or bProd Then
-            sSQL = Mid(sSQL, 1, sSQL.Length - 4) & ") "
+        ' Each group above closes itself (the status group also opens the next one), so only the
+        ' product group still needs the level group opened after it.
+        If bProd Then
             sSQL += " AND ( "
         End If
 

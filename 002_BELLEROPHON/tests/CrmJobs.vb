@@ -385,4 +385,25 @@ Public Class CrmJobs
         Assert.Equal({"Beta: Access Denied."}, s.Boxes.Said.Skip(n))
         Assert.DoesNotContain(s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)(), Function(t) t.Text = "CRM Campaigns")
     End Sub
+
+    ' Performance Targets' order-level SQL (its targets page, View SQL): a count of a data field over
+    ' the orders of the order status ticked alone, then of the product type ticked alone, runs and
+    ' gives its number.
+    <Fact>
+    Public Sub PerformanceTargetsCountsOverTheStatusOrTheProductTypeTickedAlone()
+        ' (a data field of the order level: no screen enters the fields offered there; a product
+        ' type, as Stock & M.R.P > Stock Types adds it)
+        s.Sql("INSERT INTO s3SQLGENFIELDS (FIELD, NAME) VALUES (?, ?)", "s3ORDERPRICE.sFURN", "Furniture")
+        Dim types = Session.Find(Of frmStockTypes)(s.OpenFresh("Stock & M.R.P", "Stock Types"))
+        types.txtCode.Text = "60" : types.txtDesc.Text = "Worktops" : types.chkboxSplit.Checked = False
+        Assert.Empty(s.Clicking(types.btnAddNew))
+        Dim t = Session.Find(Of frmTargets)(s.OpenFresh("Analysis", "Performance Targets"))
+        t.rbCount.Checked = True
+        t.lvData.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Furniture").Checked = True
+        t.lvStat.Items(0).Checked = True
+        Assert.Equal({"0"}, s.Clicking(t.Button2))
+        t.lvStat.Items(0).Checked = False
+        t.lvProd.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Worktops").Checked = True
+        Assert.Equal({"0"}, s.Clicking(t.Button2))
+    End Sub
 End Class
