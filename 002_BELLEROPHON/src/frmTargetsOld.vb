@@ -346,7 +346,8 @@ Public Class frmTargetsOld
             End Try
         End If
         If sItemType = "Individual" Then
-            sqlSt3 = "SELECT * from s3TARGETSUBDIVISIONS"
+            ' Individuals are the enabled users' members of staff, as Performance Targets lists them.
+            sqlSt3 = "select FORENAME, SURNAME from s3user, s3staff where s3user.enabled = 1 and s3staff.userid = s3user.sysid and (userid is not null and userid <> 0)"
             Dim rs3 As New Recordset
             rs3.ActiveConnection = myDad.myConnection
             Try
@@ -354,7 +355,7 @@ Public Class frmTargetsOld
                 rs3.Open(sqlSt3)
                 rs3.MoveFirst()
                 While Not rs3.EOF
-                    cbSub.Items.Add(rs3.Fields("NAME").Value.ToString)
+                    cbSub.Items.Add(rs3.Fields("FORENAME").Value.ToString + " " + rs3.Fields("SURNAME").Value.ToString)
                     rs3.MoveNext()
                 End While
                 cbSub.Text = cbSub.Items(0).ToString
