@@ -87,7 +87,7 @@ Public Class frmAlertAdmin
         & "VALUES (" & recID & "," & taskID & "," & assignStaffID & ",'" & Me.txtNewAlertName.Text.Replace("'", "''") & "', '" & _
         Format(Me.dtStartDate.DateTime, "MM/dd/yyyy H:mm") & "','" & _
         Format(Me.dtRemindDate.DateTime, "MM/dd/yyyy H:mm") & "', '" & _
-        getID("agAlertPriority", "Priority", Me.cmbPriority.SelectedItem, "sysPriorityID") & "', 'Open', '" & notestr & "')"
+        getID("agAlertPriority", "Priority", Me.cmbPriority.Text, "sysPriorityID") & "', 'Open', '" & notestr & "')"
         Dim cmd As New OleDb.OleDbCommand()
         cmd.Connection = myDad.myOleConnection
         cmd.CommandText = str
