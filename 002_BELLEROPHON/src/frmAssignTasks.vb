@@ -630,7 +630,11 @@ Public Class frmAssignTasks
             strSQL = "SELECT SYSCAMPAIGNID AS SYSID, SCAMPAIGNNAME AS NAME FROM AGCAMPAIGNS WHERE SCAMPAIGNNAME LIKE '%" & searchText & "%' ORDER BY SCAMPAIGNNAME"
             insertField = "iCAMPAIGNID"
         Else
+            ' A blank task type has nothing to search, so no statement is opened.
             insertField = "iProdID"
+            Me.LabelControl16.Visible = True
+            Me.LabelControl16.Text = "No products found, please refine your search."
+            Exit Sub
         End If
 
         rsProduct.Open(strSQL)
