@@ -681,12 +681,12 @@ Public Class frmBellerophonLog
 
                         sWork = My.Resources.CreateSystemTables
                         sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
-                        tResult = RunScript(sResult)
+                        tResult = RunScript(sResult) And tResult
 
                         If cnstbHelpDeskVer = True Then
                             sWork = My.Resources.CreateHelpdeskTables
                             sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
-                            tResult = RunScript(sResult)
+                            tResult = RunScript(sResult) And tResult
                             If tResult = True Then
                                 sWork = My.Resources.CreateHelpdeskData
                                 sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
@@ -695,7 +695,7 @@ Public Class frmBellerophonLog
                         ElseIf cnstbCRMVer = True Then
                             sWork = My.Resources.CreateCRMTables
                             sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
-                            tResult = RunScript(sResult)
+                            tResult = RunScript(sResult) And tResult
                             If tResult = True Then
                                 sWork = My.Resources.CreateCRMData
                                 sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
@@ -708,7 +708,7 @@ Public Class frmBellerophonLog
                         sResult = sWork.Replace("BELLHELPDESK", cnstDBNAME)
                         Dim sFinal As String = ""
                         sFinal = sResult.Replace("*TRIALKEY*", Encrypt("TRIAL-" & Now.Date & "|14"))
-                        tResult = RunScript(sFinal)
+                        tResult = RunScript(sFinal) And tResult
                 End Select
             Case Else
                 Select Case True
@@ -725,6 +725,7 @@ Public Class frmBellerophonLog
         Dim sCommands() As String
         sCommands = ParseScriptToCommands(strFile)
         Dim s As String
+        Dim bFailed As Boolean = False
         Try
             If sqlCon.State <> ConnectionState.Open Then
                 sqlCon.Open()
@@ -737,14 +738,14 @@ Public Class frmBellerophonLog
                     Try
                         sqlCmd.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        bFailed = True
                     End Try
                 End If
             Next
         Catch ex As Exception
             Return (False)
         End Try
-        Return (True)
+        Return (Not bFailed)
     End Function
 
     Public Function CheckVersion() As Integer

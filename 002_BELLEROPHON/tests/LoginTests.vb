@@ -53,6 +53,15 @@ Public Class LoginTests
         boxes.Run(Sub() main.Close())
     End Sub
 
+    ' A statement of a setup script that the server refuses fails the script's run, so that a new
+    ' database whose scripts failed is not reported as created.
+    <Fact>
+    Public Sub SetupScriptWithARefusedStatementFails()
+        Dim go = vbCrLf & "GO" & vbCrLf
+        Assert.False(db.Login.RunScript("USE [" & db.Name & "]" & go & "SELECT NOSUCHCOLUMN FROM s3USER" & go & "SELECT COUNT(*) FROM s3USER" & go))
+        Assert.True(db.Login.RunScript("USE [" & db.Name & "]" & go & "SELECT COUNT(*) FROM s3USER" & go))
+    End Sub
+
     <Fact>
     Public Sub WrongPasswordIsRefused()
         Dim login = OpenLogin(db.Name, FirstUser, "not the password")
