@@ -156,9 +156,9 @@ Public Class frmPeriodAdmin
                             tempapp.End = tempapp.End & " 23:59"
                         Else
 
-                            ' VB's And evaluates both sides, so cmbExtraWeekPeriod must hold a
-                            ' number even when the 5th week box is unchecked, or CInt throws.
-                            If ch5thWeek.Checked And x = CInt(cmbExtraWeekPeriod.Text) Then
+                            ' AndAlso reads cmbExtraWeekPeriod only when the 5th week box is
+                            ' checked, so it may be left empty otherwise.
+                            If ch5thWeek.Checked AndAlso x = CInt(cmbExtraWeekPeriod.Text) Then
                                 Dim y5 As Integer = 0
                                 For y5 = 0 To chLBExtraWeekYears.CheckedItems.Count - 1
                                     If ey = chLBExtraWeekYears.CheckedItems(y5) Or sSysYearEnd = chLBExtraWeekYears.CheckedItems(y5) Then

@@ -298,6 +298,20 @@ Public Class SystemOptionsJobs
         Assert.Equal({"Fitting 0", "Survey 1", "Disposal 2"}, found)
     End Sub
 
+    ' Company Information's Period Admin page (only the full edition shows it; built here as the
+    ' page's loadTabs builds it): thirteen four-week periods of one year, with the 5th week left
+    ' unticked and its period left empty, are all set up.
+    <Fact>
+    Public Sub PeriodAdminSetsUpFourWeekPeriodsWithNoFifthWeek()
+        Dim f As New frmPeriodAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        s.Boxes.Run(Sub() f.popCombos())
+        f.dtStartDate.DateTime = New Date(2031, 1, 6)
+        f.cmbNumPeriods.Text = "13"
+        Assert.Equal("4 Weeks", f.cmbIntervals.Text)
+        Assert.Equal({"Periods have now been setup."}, s.Saying(Sub() Session.Click(f.SimpleButton1)))
+        Assert.Equal(13, Count("SELECT COUNT(*) FROM agACCOUNTPERIODS WHERE PYEAR = ?", "2031/2032"))
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
