@@ -16,7 +16,7 @@ Partial Public Class frmSalesOrdsNew
         myCMD = "INSERT INTO s3ORDERDETAIL SELECT " & s3GBCode.GetNewSeed(myDad).ToString & ", " & iStockID.ToString & ", " & _
         "sRANGE, sCARCASS, sHANDLE, sDRAWER, sHANDING, sDECOREND, sDECORHAND, " & iQty.ToString & ", sLENGTH, 0, 0, " & _
         myDad.UserId.ToString & ", '" & Format(Today, "MM/dd/yyyy HH:mm") & "', " & iNewOrdNo.ToString & ", 0, sLINENOTES, null, null, null, " & _
-        "sEXPLODED, sWIDTH, null, null, null, null, null, null, null, SYSCURRENCIES, sEXCHRATE, null, null, null, sITEMCODE, sIGNORELIST FROM s3ORDERDETAIL where SYSID=" & iOrdDetID.ToString
+        "sEXPLODED, sWIDTH, null, null, null, null, null, null, null, SYSCURRENCIES, sEXCHRATE, null, null, null, sITEMCODE, sIGNORELIST, " & s3GBCode.cnstVATVALUE.ToString & " FROM s3ORDERDETAIL where SYSID=" & iOrdDetID.ToString
         myOleCommand.CommandText = myCMD
         myOleCommand.Connection = myDad.myOleConnection
         myOleCommand.ExecuteScalar()
