@@ -177,6 +177,7 @@ Public Class frmPeriodAdmin
                                                 tempapp.LabelId = 5
                                             Case Is > 0
                                         End Select
+                                        Exit For
                                     Else
                                         tempapp.Start = sSysDate.AddMinutes(1)
                                         tempapp.End = tempapp.Start.Date.AddDays(27)

@@ -312,6 +312,26 @@ Public Class SystemOptionsJobs
         Assert.Equal(13, Count("SELECT COUNT(*) FROM agACCOUNTPERIODS WHERE PYEAR = ?", "2031/2032"))
     End Sub
 
+    ' Period Admin: three years of four-week periods with a 5th week in period 13, the first and the
+    ' third year ticked for it: the first year's period 13 runs to the end of the extra week.
+    <Fact>
+    Public Sub PeriodAdminGivesTheExtraWeekWhenMoreThanOneYearIsTicked()
+        Dim f As New frmPeriodAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        s.Boxes.Run(Sub() f.popCombos())
+        f.dtStartDate.DateTime = New Date(2041, 1, 7)
+        f.cmbNumYears.Text = "3"
+        f.cmbNumPeriods.Text = "13"
+        f.ch5thWeek.Checked = True
+        f.cmbExtraWeekPeriod.Text = "13"
+        f.dtExtraWeek.DateTime = New Date(2042, 1, 6)
+        Assert.Equal({"2042", "2043", "2044"}, f.chLBExtraWeekYears.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+        f.chLBExtraWeekYears.SetItemChecked(0, True)
+        f.chLBExtraWeekYears.SetItemChecked(2, True)
+        Assert.Equal({"Periods have now been setup."}, s.Saying(Sub() Session.Click(f.SimpleButton1)))
+        Dim ends = s.Sql("SELECT PPERIODEND FROM agACCOUNTPERIODS WHERE PYEAR = ? AND PPERIODNO = 13", "2041/2042")
+        Assert.Equal(New Date(2042, 1, 12, 23, 59, 0), CDate(ends.Fields(0).Value))
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
