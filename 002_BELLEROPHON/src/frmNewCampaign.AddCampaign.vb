@@ -203,7 +203,9 @@ Partial Public Class frmNewCampaign
 
                                         Select Case emailAddress
 
-                                            Case "delivery"
+                                            ' A campaign saved while its task had no document has no address type: the
+                                            ' screen's own first choice, delivery, is taken.
+                                            Case "delivery", ""
                                                 fieldName = "defDELIVERY"
 
                                             Case "headOffice"

@@ -271,7 +271,9 @@ Partial Public Class frmNewCampaign
                                         campaignID
                                         resaSub = FixNull(tempCMD.ExecuteScalar)
                                         Select Case resaSub
-                                            Case "delivery"
+                                            ' A campaign saved while its task had no document has no address type: the
+                                            ' screen's own first choice, delivery, is taken.
+                                            Case "delivery", ""
                                                 addrFLD = "defDELIVERY"
                                             Case "headOffice"
                                                 addrFLD = "defHEADOFFICE"

@@ -98,7 +98,9 @@ Partial Public Class frmNewCampaign
                                             myCMD.CommandText = "SELECT SADDTYPE FROM AGCAMPAIGNS WHERE SYSCAMPAIGNID = " & campaignID
                                             custAddType = s3GBCode.FixNull(myCMD.ExecuteScalar)
                                             Select Case custAddType
-                                                Case "delivery"
+                                                ' A campaign saved while its task had no document has no address type: the
+                                                ' screen's own first choice, delivery, is taken.
+                                                Case "delivery", ""
                                                     fldName = "defDELIVERY"
                                                 Case "headOffice"
                                                     fldName = "defHEADOFFICE"
