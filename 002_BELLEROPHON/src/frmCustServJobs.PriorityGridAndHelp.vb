@@ -46,13 +46,15 @@ Partial Public Class frmCustServJobs
                                 myJobID = CType(myexec.ExecuteScalar, Long)
                                 If myCombobox.Text <> "" Then
                                     'Days required is attahed to the Sub ID
-                                    myDefSQL = "SELECT agHELPDESKMAINTENANCE.SYSHELPDESKMAINTENANCE FROM agHELPDESKMAINTENANCE INNER JOIN agHELPDESKSUB ON agHELPDESKMAINTENANCE.iASSOCIATEDITEM =agHELPDESKSUB.SYSHELPDESKSUB WHERE agHELPDESKSUB.iMAINID=" & myJobID.ToString & " AND agHELPDESKMAINTENANCE.iDEPTID=" & myDeptID.ToString
+                                    myDefSQL = "SELECT agHELPDESKMAINTENANCE.SYSHELPDESKMAINTENANCE FROM agHELPDESKMAINTENANCE INNER JOIN agHELPDESKSUB ON agHELPDESKMAINTENANCE.iASSOCIATEDITEM =agHELPDESKSUB.SYSHELPDESKSUB WHERE agHELPDESKSUB.iMAINID=" & myJobID.ToString & " AND agHELPDESKSUB.sDESC=? AND agHELPDESKMAINTENANCE.iDEPTID=" & myDeptID.ToString
                                     myexec.CommandText = myDefSQL
                                     myexec.Connection = myDad.myOleConnection
-                                    ' myJobID now holds the maintenance SYSID, not the main ID.
-                                    ' ExecuteScalar takes the first matching maintenance row under
-                                    ' any sub of this main.
+                                    myexec.Parameters.Clear()
+                                    myexec.Parameters.AddWithValue("@sDESC", myCombobox.Text)
+                                    ' myJobID now holds the maintenance SYSID of the selected sub,
+                                    ' not the main ID.
                                     myJobID = CType(myexec.ExecuteScalar, Long)
+                                    myexec.Parameters.Clear()
                                     'Set est date
                                     SetEstDateByPriority(myJobID)
                                 End If

@@ -763,6 +763,56 @@ Public Class HelpdeskJobs
         Assert.Equal(-1, JobRow(jobs, "Boiler leaking"))
     End Sub
 
+    ' Help Desk: a new job's estimated date follows the SLA days of the sub type chosen, here the
+    ' second of a main type's two (Maintenance page: Add Type, its sub types; SLA Targets: 1 day at
+    ' every level for Laptop, 10 for Desktop), when the priority is chosen after the sub type.
+    <Fact>
+    Public Sub HelpDeskEstDateFollowsTheChosenSubTypesDays()
+        Dim cs = Session.Find(Of frmCustServ)(OpenFresh("Help Desk", "Help Desk"))
+        Try
+            s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(4))
+            Dim maint = DirectCast(cs.tbMain.TabPages(4).Controls(0), frmCustServAdmin)
+            maint.txtNewType.Text = "Hardware"
+            maint.listFormat.SelectedItem = "Single Selection"
+            s.Boxes.Run(Sub() Session.Click(maint.bttnAddNewType))
+            maint.gridviewTypes.FocusedRowHandle = RowOf(maint.gridviewTypes, "sDESC", "Hardware")
+            For Each subType In {"Laptop", "Desktop"}
+                maint.bttnEditAddSub.Text = subType
+                s.Boxes.Run(Sub() Session.Invoke(maint.bttnEditAddSub, "OnKeyUp", New KeyEventArgs(Keys.Enter)))
+            Next
+            s.Boxes.Run(Sub() maint.XtraTabControl1.SelectedTabPage = maint.tpageSLA)
+            maint.GVpriority.FocusedRowHandle = RowOf(maint.GVpriority, "sDESC", "Hardware")
+            For Each target In {({"Laptop", "1"}), ({"Desktop", "10"})}
+                maint.GVsubTypes.FocusedRowHandle = RowOf(maint.GVsubTypes, "sDESC", target(0))
+                For Each box In {maint.txtVlow, maint.txtLow, maint.txtMed, maint.txtHigh, maint.txtVhigh, maint.txtUrgent}
+                    box.Text = target(1)
+                Next
+                Assert.Empty(s.Saying(Sub() Session.Click(maint.BtnSaveDays)))
+            Next
+            Assert.Equal("2", s.Scalar("SELECT COUNT(*) FROM agHELPDESKMAINTENANCE WHERE iHIGH IS NOT NULL"))
+            ' (the main type drives the estimated date: no screen sets that)
+            s.Sql("UPDATE agHELPDESKMAIN SET bDEFAULT = 'True' WHERE sDESC = ?", "Hardware")
+
+            Dim page = OpenFresh("Help Desk", "Help Desk")
+            cs = Session.Find(Of frmCustServ)(page)
+            Dim jobs = Session.Find(Of frmCustServJobs)(page)
+            s.Boxes.Run(Sub() cs.tbMain.SelectedTabPage = cs.tbMain.TabPages(1))
+            s.Boxes.Run(Sub() cs.barbttnNew.PerformClick())
+            Dim hardware = jobs.pnlSingleType.Controls.OfType(Of DevExpress.XtraEditors.ComboBoxEdit)().Single(Function(c) c.Name = "comboboxHardware")
+            s.Boxes.Run(Sub() hardware.SelectedItem = "Desktop")
+            Assert.Empty(s.Saying(Sub() jobs.comboboxPriority.SelectedItem = "HIGH"))
+            ' (10 weekdays on, not Laptop's 1)
+            Assert.True(jobs.comboboxEstDate.DateTime >= Today.AddDays(10), jobs.comboboxEstDate.DateTime.ToString())
+        Finally
+            For Each p In s.Main.xtcMain.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Where(Function(t) t.Text = "Help Desk").ToList()
+                p.Dispose()
+            Next
+            s.Sql("DELETE FROM agHELPDESKMAINTENANCE WHERE iASSOCIATEDITEM IN (SELECT SYSHELPDESKSUB FROM agHELPDESKSUB WHERE iMAINID IN (SELECT SYSHELPDESKMAIN FROM agHELPDESKMAIN WHERE sDESC = ?))", "Hardware")
+            s.Sql("DELETE FROM agHELPDESKSUB WHERE iMAINID IN (SELECT SYSHELPDESKMAIN FROM agHELPDESKMAIN WHERE sDESC = ?)", "Hardware")
+            s.Sql("DELETE FROM agHELPDESKMAIN WHERE sDESC = ?", "Hardware")
+        End Try
+    End Sub
+
     ' The System Administrator may change the estimated completion dates: Change Est Date ticked
     ' for them on the Help Desk's Maintenance page (department users), Save (once).
     Private Sub AllowEstDates()
