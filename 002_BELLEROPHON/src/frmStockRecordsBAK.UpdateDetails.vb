@@ -92,7 +92,7 @@ Partial Public Class frmStockRecordsBAK
             lStockType.Text = ""
             lStockType.Text = getStockType(RS3.Fields("sSTOCKTYPE").Value)
             lTYPECODE.Text = RS3.Fields("sSTOCKTYPE").Value.ToString
-            If RS3.Fields("sINGUIDE").Value = True Then
+            If FixNullBool(RS3.Fields("sINGUIDE").Value) = True Then
                 cAvail.Checked = True
             Else
                 cAvail.Checked = False
