@@ -171,7 +171,7 @@ Public Class frmStockTake
         myViewer.Dock = DockStyle.Fill
         myViewer.Zoom(2)
 
-        tcStockTake.TabPages(tbLoadName.Text).Controls.Add(myViewer)
+        tcStockTake.TabPages(tcStockTake.TabPages.Count - 1).Controls.Add(myViewer)
         ' Shows the report tab just added, which is always the last one.
         tcStockTake.SelectedTab = tcStockTake.TabPages(tcStockTake.TabPages.Count - 1)
 

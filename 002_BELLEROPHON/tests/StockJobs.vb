@@ -544,6 +544,44 @@ Public Class StockJobs
         Assert.Equal("STOCK TAKE -1: current 8 -> 7, on order 0 -> 0, unallocated 0 -> 0", Moves(id).Last())
     End Sub
 
+    ' Print Sheets for a published take, pressed twice, opens a tab of the take's name each time,
+    ' each holding its own viewer of the sheets' report (STOCKTAKE2, imported in System Options >
+    ' Report Store), and shows the second.
+    <Fact>
+    Public Sub StockTakePrintsItsSheetsTwice()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "StockJobs " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim report = IO.Path.Combine(folder, "STOCKTAKE2.rpt")
+        IO.File.WriteAllText(report, "STOCKTAKE2")
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiRepStore.PerformClick())
+        Dim store = Session.Find(Of frmReportStore1)(m.xtcSystem.SelectedTabPage)
+        Assert.Empty(s.WithFile("Please Select a New Report to Import", report, Sub() store.btnImportNewRep.PerformClick()))
+        IO.File.Delete(report)   ' (the folder stays: Mono's file dialog opens next in the last folder used, and loops in one that is gone)
+        StockItemWithARange(92, "PLINTH3", "Oak")
+        BookIn("PLINTH3", "BINPLINTH3", 4)
+        Dim f = Session.Find(Of frmStockTake)(s.OpenFresh(Stock, "Stock Take"))
+        f.tcStockTake.SelectedTab = f.tbCreate
+        f.tbName.Text = "Oak count"
+        f.cbTakeType.SelectedItem = "Stock"
+        f.cbLocations.SelectedItem = "BINPLINTH3"
+        Assert.Empty(s.Saying(Sub() f.btList.PerformClick()))
+        Assert.Equal({"Continue to publish stock take?", "Successfully published stock take"}, s.Saying(Sub() f.bPublish.PerformClick()))
+        f.dtLoadDate.Value = Today
+        f.dtFromDate.Value = Today
+        s.Boxes.Run(Sub() Session.Invoke(f.tbLoadName, "OnDropDown", EventArgs.Empty))
+        f.tbLoadName.SelectedItem = "Oak count"
+        Assert.Empty(s.Saying(Sub() f.btSheets.PerformClick()))
+        f.tcStockTake.SelectedTab = f.tbCreate   ' (back to the button)
+        Assert.Empty(s.Saying(Sub() f.btSheets.PerformClick()))
+        Dim tabs = f.tcStockTake.TabPages.Cast(Of TabPage)().Where(Function(t) t.Text = "Oak count").ToList()
+        Assert.Equal(2, tabs.Count)
+        Assert.Same(tabs(1), f.tcStockTake.SelectedTab)
+        Assert.Equal({1, 1}, tabs.Select(Function(t) t.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().Count()))
+        Dim viewer = Session.Find(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)(f.tcStockTake.SelectedTab)
+        Assert.Equal("Oak count", CStr(viewer.ParameterFieldInfo.Cast(Of CrystalDecisions.Shared.ParameterField)().Single(Function(p) p.Name = "@MYNAME").CurrentValues(0).Value))
+    End Sub
+
     ' Stock Export writes the published items with their price in each range of the ticked
     ' catalogues to the file a user names; with no catalogue ticked it asks for one.
     <Fact>
