@@ -158,7 +158,7 @@ Partial Public Class frmReportStore
             Dim rsIXDETRA As New ADODB.Recordset
             Dim cmd1 As New OleDbCommand
             cmd1.Connection = myDad.myOleConnection
-            Dim SA, sNewCode, sOldCode, sRouter As String
+            Dim SA, sNewCode, sOldCode, sRouter, sBackup As String
             Dim iCount, iOK, iError As Integer
             Dim lSTOCKID, lRouterID, lStageID As Long
             sNewCode = ""
@@ -177,7 +177,8 @@ Partial Public Class frmReportStore
 
             ' Button5 backs up this same table under the same name pattern, so running both jobs
             ' within one minute makes the second backup fail before anything changes.
-            SA = "SELECT * INTO s3STOCKDESCRIPTION_" & Format(Now(), "ddMMyyyy_HHmm").ToString & " FROM s3STOCKDESCRIPTION"
+            sBackup = "s3STOCKDESCRIPTION_" & Format(Now(), "ddMMyyyy_HHmm").ToString
+            SA = "SELECT * INTO " & sBackup & " FROM s3STOCKDESCRIPTION"
             cmd1.CommandText = SA
             cmd1.ExecuteScalar()
 
@@ -190,7 +191,7 @@ Partial Public Class frmReportStore
 
             ' Pass one must finish before pass two. Any item already holding a NEWCODE is moved
             ' aside to DIS plus its code and unpublished, so the rename below does not give two
-            ' items the same sOURCODE.
+            ' items the same sOURCODE; an item whose own code a row renames is left to that rename.
             SA = "SELECT * FROM agBREMACODES ORDER BY CODE ASC"
             rsIXDETRA.Open(SA, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
             If rsIXDETRA.RecordCount > 0 Then
@@ -201,7 +202,7 @@ Partial Public Class frmReportStore
                     ' already taken.
                     sOldCode = rsIXDETRA.Fields("NEWCODE").Value
 
-                    SA = "SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE='" & Replace(sOldCode, "'", "''") & "'"
+                    SA = "SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE='" & Replace(sOldCode, "'", "''") & "' AND sOURCODE NOT IN (SELECT CODE FROM agBREMACODES WHERE CODE IS NOT NULL)"
                     cmd1.CommandText = SA
 
                     cmd1.Connection = myDad.myOleConnection
@@ -240,9 +241,9 @@ Partial Public Class frmReportStore
 
             Do While rsIXDETRA.EOF = False
                 sNewCode = rsIXDETRA.Fields("NEWCODE").Value
-                ' Rows run in CODE order, and each WHERE sees codes renamed by earlier rows in
-                ' this pass.
-                SA = "UPDATE s3STOCKDESCRIPTION SET sOURCODE='" & Replace(sNewCode, "'", "''") & "' WHERE sOURCODE='" & Replace(rsIXDETRA.Fields("CODE").Value & "", "'", "''") & "'"
+                ' Each row renames the item that held its CODE before the conversion (in the backup
+                ' above), so an item renamed by an earlier row in this pass is not renamed again.
+                SA = "UPDATE s3STOCKDESCRIPTION SET sOURCODE='" & Replace(sNewCode, "'", "''") & "' WHERE sSTOCKID IN (SELECT sSTOCKID FROM " & sBackup & " WHERE sOURCODE='" & Replace(rsIXDETRA.Fields("CODE").Value & "", "'", "''") & "')"
                 cmd1.CommandText = SA
                 Try
                     ' ExecuteScalar gives no row count here, so success only means no exception
