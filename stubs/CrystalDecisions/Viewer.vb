@@ -87,13 +87,13 @@ Namespace CrystalDecisions.Windows.Forms
             MyBase.OnPaint(e)
             Dim doc As ReportDocument = TryCast(source, ReportDocument)
             Dim lines As List(Of String) = If(doc IsNot Nothing AndAlso doc.IsLoaded, doc.Lines(), New List(Of String) From {"No report is loaded."})
-            Using f As New Font("Arial", 9 * zoomFactor)
+            Using f As New Font("Arial", 9 * zoomFactor), bold As New Font(f, FontStyle.Bold)
                 Dim page As New RectangleF(10 + AutoScrollPosition.X, 10 + AutoScrollPosition.Y, 595 * zoomFactor * 1.33F, (lines.Count + 4) * f.Height)
                 AutoScrollMinSize = New Size(CInt(page.Width + 20), CInt(page.Height + 20))
                 e.Graphics.FillRectangle(Brushes.White, page)
                 e.Graphics.DrawRectangle(Pens.Gray, page.X, page.Y, page.Width, page.Height)
                 For i As Integer = 0 To lines.Count - 1
-                    e.Graphics.DrawString(lines(i), If(i = 0, New Font(f, FontStyle.Bold), f), Brushes.Black, page.X + 2 * f.Height, page.Y + (i + 2) * f.Height)
+                    e.Graphics.DrawString(lines(i), If(i = 0, bold, f), Brushes.Black, page.X + 2 * f.Height, page.Y + (i + 2) * f.Height)
                 Next
             End Using
         End Sub
