@@ -1032,4 +1032,43 @@ Public Class ManufacturingJobs
         Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
+
+    ' New Process List's Send, on the normal orders' list, sends and takes off the parts of the
+    ' normal order only: an internal order of the same part and colour, exploded from the internal
+    ' orders' list, keeps its parts to process and is not linked to the batch, until it is sent
+    ' from its own list. (Two units each, so that the Panel Saw's batches of three shelves stay
+    ' the other tests'.)
+    <Fact>
+    Public Sub NewProcessListSendsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of two tall units (three shelves each), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-71", "INTERNAL", "TU500", "2")
+        Dim order = KeyLiveOrder("LEG-72", "NORMAL", "TU500", "2")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        Dim explode = Sub(type As String, o As Integer)
+                          s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
+                          s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+                          f.GVorders.ClearSelection()
+                          f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.ToString))
+                          Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+                      End Sub
+        Dim send = Function(type As String)
+                       s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
+                       s.Boxes.Run(Sub() f.cbi1.Checked = True)
+                       Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
+                       Assert.Equal("6", Convert.ToString(f.GVcutlist.GetRowCellValue(part, "QTY")))
+                       Pick(f.SawToSendDropDown, "Panel Saw")
+                       Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+                       Assert.Empty(s.Saying(Sub() f.tbsendtosaw.PerformClick()))
+                       Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+                   End Function
+        explode("INTERNAL", internal)
+        explode("NORMAL", order)
+        Dim sent = send("NORMAL")
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|6"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        sent = send("INTERNAL")
+        Assert.Equal({internal.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
 End Class
