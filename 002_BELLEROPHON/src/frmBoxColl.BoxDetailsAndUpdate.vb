@@ -324,11 +324,12 @@ Partial Public Class frmBoxColl
                             cmdBoxUpdate.Parameters.AddWithValue("@FOCOLLID", BoxID)
                             cmdBoxUpdate.Parameters.AddWithValue("@ORDLINEID", AllItems)
                             Try
-                                ' An insert failure is reported, but the loop still goes on to set
-                                ' the line's status below.
+                                ' An insert failure is reported, and the line is left with its
+                                ' status, as it is not in the box; the loop goes on to the next.
                                 cmdBoxUpdate.ExecuteScalar()
                             Catch ex As Exception
                                 s3GBCode.cMsgBoxOK("OK", "On error occured! Contact Support Quote 0x38353698", "Error on Box Update", True, True)
+                                Continue For
                             End Try
 
                             'update detail record
