@@ -52,9 +52,9 @@ Public Class frmSawQueue
                 Dim xLen As Int16 = 0
                 Dim yLen As Int16 = 0
                 ' sX and sY must fit in Int16, because CShort throws above 32767 and that ends the
-                ' fill for the rows after it.
-                xLen = CShort(myQuery.Fields("sx").Value)
-                yLen = CShort(myQuery.Fields("sy").Value)
+                ' fill for the rows after it. A part with no structure row (null sizes) shows 0.
+                If Not IsDBNull(myQuery.Fields("sx").Value) Then xLen = CShort(myQuery.Fields("sx").Value)
+                If Not IsDBNull(myQuery.Fields("sy").Value) Then yLen = CShort(myQuery.Fields("sy").Value)
                 ' Each taped edge adds 3 to the displayed size. Edges 2 and 4 widen Y, and edges 1
                 ' and 3 widen X. For example, sX 600 with edges 1 and 3 taped shows as 606.
                 If myQuery.Fields("sEDGE2").Value.ToString = "True" Then
@@ -77,8 +77,9 @@ Public Class frmSawQueue
                 mylist.SubItems(0).Tag = myQuery.Fields("mSYSID").Value
                 mylist.SubItems.Add("")
                 ' cCOLOR holds an ARGB integer, so the colour cell is painted in the part's actual
-                ' colour.
-                mylist.SubItems(0).BackColor = System.Drawing.Color.FromArgb(CInt(myQuery.Fields("cCOLOR").Value))
+                ' colour. Colour rows are outer-joined (a batch of all colours is sent as colour
+                ' -1), so a null cCOLOR leaves the default back colour.
+                If Not IsDBNull(myQuery.Fields("cCOLOR").Value) Then mylist.SubItems(0).BackColor = System.Drawing.Color.FromArgb(CInt(myQuery.Fields("cCOLOR").Value))
                 mylist.SubItems(0).ForeColor = Color.Black
 
                 mylist.SubItems(1).Text = myQuery.Fields("sOURCODE").Value.ToString
