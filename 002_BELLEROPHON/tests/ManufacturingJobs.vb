@@ -1071,4 +1071,30 @@ Public Class ManufacturingJobs
         Assert.Equal({internal.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
     End Sub
+
+    ' Its Bin Selected List (Yes), on the normal orders' list, takes off the parts of the normal
+    ' order only; the internal order's parts of the same part and colour go when its own list is
+    ' binned.
+    <Fact>
+    Public Sub NewProcessListBinsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of a tall unit (three shelves), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-73", "INTERNAL", "TU500", "1")
+        Dim order = KeyLiveOrder("LEG-74", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        For Each o In {New With {.Type = "INTERNAL", .Order = internal}, New With {.Type = "NORMAL", .Order = order}}
+            s.Boxes.Run(Sub() f.cbtype.SelectedItem = o.Type)
+            s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+            f.GVorders.ClearSelection()
+            f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.Order.ToString))
+            Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+        Next
+        s.Boxes.Run(Sub() f.cbi1.Checked = True)
+        s.Boxes.Run(Sub() Session.Reveal(f.btchkedtobin))
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Saying(Sub() f.btchkedtobin.PerformClick()))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        s.Boxes.Run(Sub() f.cbtype.SelectedItem = "INTERNAL")
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Saying(Sub() f.btchkedtobin.PerformClick()))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
 End Class
