@@ -105,6 +105,19 @@ Partial Public Class frmManuCutList
         ' This loop starts only after every saw row is in. In each row the batch link is made
         ' before the delete, because the link is selected from the s3ORDERBOM rows that the delete
         ' then removes.
+        ' Only the orders the cut list was drawn from (RefreshCutList's delivery cutoff, product
+        ' type and, unless all colours are batched, order type: its constant is the SYSID of that
+        ' name) are linked to the batch and give up their BOM lines. addListed adds these values
+        ' after each statement's own parameters.
+        Dim sListed As String = " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & IIf(cbBatchAll.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
+        Dim listedDate As Date = MyDate.AddDays((ReturnWeeks() + 1) * 7).Date
+        Dim addListed = Sub()
+                            myCommand.Parameters.AddWithValue("?", listedDate)
+                            myCommand.Parameters.AddWithValue("?", s3GBCode.cnstAMENDOVER)
+                            myCommand.Parameters.AddWithValue("?", s3GBCode.cnstLIVEORDER)
+                            myCommand.Parameters.AddWithValue("?", getKBBType())
+                            If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", UCase(cbType.Text))
+                        End Sub
         For Each myItem In lvCutList.Items
             If failedItems.Contains(myItem) Then Continue For
             Dim myCOLOR As String = myItem.SubItems(0).Tag.ToString
@@ -114,12 +127,13 @@ Partial Public Class frmManuCutList
             ' There is no column list, so the values follow s3ORDERBATCH's column order: order id,
             ' batch number, the row's quantity text, 0. DISTINCT gives one link per order even
             ' when the order has several BOM rows for this colour and part.
-            mySql = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & myBatchNewNo.ToString & ",?,0 FROM s3ORDERBOM WHERE " & IIf(cbBatchAll.Checked, "", "COLORID=? AND ") & "PARTID=?"
+            mySql = "INSERT INTO s3ORDERBATCH SELECT DISTINCT ORDERID," & myBatchNewNo.ToString & ",?,0 FROM s3ORDERBOM WHERE " & IIf(cbBatchAll.Checked, "", "COLORID=? AND ") & "PARTID=?" & sListed
             myCommand.CommandText = mySql
             myCommand.Parameters.Clear()
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(3).Text)
             If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", myCOLOR)
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
+            addListed()
             Try
                 myCommand.ExecuteScalar()
             Catch exp As Exception
@@ -128,11 +142,12 @@ Partial Public Class frmManuCutList
             End Try
 
             If cbBatchAll.Checked = False Then
-                mySql = "DELETE FROM s3ORDERBOM WHERE COLORID=? AND PARTID=?"
+                mySql = "DELETE FROM s3ORDERBOM WHERE COLORID=? AND PARTID=?" & sListed
                 myCommand.CommandText = mySql
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", myCOLOR)
                 myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
+                addListed()
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
@@ -140,10 +155,11 @@ Partial Public Class frmManuCutList
                 End Try
             Else
                 ' With Batch All ticked, the part is removed from s3ORDERBOM in every colour.
-                mySql = "DELETE FROM s3ORDERBOM WHERE PARTID=?"
+                mySql = "DELETE FROM s3ORDERBOM WHERE PARTID=?" & sListed
                 myCommand.CommandText = mySql
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
+                addListed()
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
