@@ -984,6 +984,25 @@ Public Class ManufacturingJobs
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
     End Sub
 
+    ' Its Bin (Yes), on the normal orders' cutting list, takes off the parts of the normal order
+    ' only; the internal order's parts of the same part and colour go when its own list is binned.
+    <Fact>
+    Public Sub ProcessListsBinsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of a tall unit (three shelves), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-83", "INTERNAL", "TU500", "1")
+        Dim order = KeyLiveOrder("LEG-84", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        ExplodeListed(f, "INTERNAL", internal)
+        ExplodeListed(f, "NORMAL", order)
+        s.Boxes.Run(Sub() Session.Reveal(f.lvCutList))
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Clicking(f.btBin))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        s.Boxes.Run(Sub() f.cbType.SelectedItem = "INTERNAL")
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Clicking(f.btBin))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
+
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
     ' query still named "New Query" is refused.
     <Fact>
