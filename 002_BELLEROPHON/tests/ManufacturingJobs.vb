@@ -956,20 +956,20 @@ Public Class ManufacturingJobs
     ' Process Lists' Send, on the normal orders' list, sends and takes off the parts of the normal
     ' order only: an internal order of the same part and colour, exploded from the internal orders'
     ' list, keeps its parts to process and is not linked to the batch, until it is sent from its
-    ' own list. (Two units each, so that the Panel Saw's batches of three shelves stay the other
-    ' tests'.)
+    ' own list. (Three units each: the Panel Saw's batches of three shelves stay the other tests',
+    ' and the uncut White left is a total that New Process Planning's ranking makes 100 exactly.)
     <Fact>
     Public Sub ProcessListsSendsOnlyTheListedOrdersParts()
-        ' An internal and a normal order of two tall units (three shelves each), keyed and taken live.
-        Dim internal = KeyLiveOrder("LEG-81", "INTERNAL", "TU500", "2")
-        Dim order = KeyLiveOrder("LEG-82", "NORMAL", "TU500", "2")
+        ' An internal and a normal order of three tall units (three shelves each), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-81", "INTERNAL", "TU500", "3")
+        Dim order = KeyLiveOrder("LEG-82", "NORMAL", "TU500", "3")
         Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
         ExplodeListed(f, "INTERNAL", internal)
         ExplodeListed(f, "NORMAL", order)
         Dim send = Function(type As String)
                        s.Boxes.Run(Sub() f.cbType.SelectedItem = type)
                        Dim part = f.lvCutList.Items.Cast(Of ListViewItem)().Single(Function(i) Convert.ToString(i.SubItems(1).Tag) = Id("SH500").ToString)
-                       Assert.Equal("6", part.SubItems(3).Text)
+                       Assert.Equal("9", part.SubItems(3).Text)
                        Pick(f.SawToSendDropDown, "Panel Saw")
                        Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
                        Assert.Empty(s.Saying(Sub() f.tbSendToSaw.PerformClick()))
@@ -978,7 +978,7 @@ Public Class ManufacturingJobs
         Dim sent = send("NORMAL")
         Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
-        Assert.Equal({white & "|" & Id("SH500") & "|6"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        Assert.Equal({white & "|" & Id("SH500") & "|9"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
         sent = send("INTERNAL")
         Assert.Equal({internal.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
