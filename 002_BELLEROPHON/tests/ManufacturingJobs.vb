@@ -943,6 +943,66 @@ Public Class ManufacturingJobs
         Assert.Empty(Rows("SELECT PARTID FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 
+    ' Process Lists' Explode of an order from the list of its order type (picked in the type box).
+    Private Sub ExplodeListed(ByVal f As frmManuCutList, ByVal type As String, ByVal order As Integer)
+        s.Boxes.Run(Sub() f.cbType.SelectedItem = type)
+        s.Boxes.Run(Sub() f.btRefresh.PerformClick())
+        Dim row = f.lvOrders.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells(2).Value) = order.ToString)
+        f.lvOrders.ClearSelection()
+        row.Selected = True
+        Assert.Equal({"Complete"}, s.Saying(Sub() f.btExplodeOrders.PerformClick()))
+    End Sub
+
+    ' Process Lists' Send, on the normal orders' list, sends and takes off the parts of the normal
+    ' order only: an internal order of the same part and colour, exploded from the internal orders'
+    ' list, keeps its parts to process and is not linked to the batch, until it is sent from its
+    ' own list. (Three units each: the Panel Saw's batches of three shelves stay the other tests',
+    ' and the uncut White left is a total that New Process Planning's ranking makes 100 exactly.)
+    <Fact>
+    Public Sub ProcessListsSendsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of three tall units (three shelves each), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-81", "INTERNAL", "TU500", "3")
+        Dim order = KeyLiveOrder("LEG-82", "NORMAL", "TU500", "3")
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        ExplodeListed(f, "INTERNAL", internal)
+        ExplodeListed(f, "NORMAL", order)
+        Dim send = Function(type As String)
+                       s.Boxes.Run(Sub() f.cbType.SelectedItem = type)
+                       Dim part = f.lvCutList.Items.Cast(Of ListViewItem)().Single(Function(i) Convert.ToString(i.SubItems(1).Tag) = Id("SH500").ToString)
+                       Assert.Equal("9", part.SubItems(3).Text)
+                       Pick(f.SawToSendDropDown, "Panel Saw")
+                       Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+                       Assert.Empty(s.Saying(Sub() f.tbSendToSaw.PerformClick()))
+                       Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+                   End Function
+        Dim sent = send("NORMAL")
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|9"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        sent = send("INTERNAL")
+        Assert.Equal({internal.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
+
+    ' Its Bin (Yes), on the normal orders' cutting list, takes off the parts of the normal order
+    ' only; the internal order's parts of the same part and colour go when its own list is binned.
+    <Fact>
+    Public Sub ProcessListsBinsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of a tall unit (three shelves), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-83", "INTERNAL", "TU500", "1")
+        Dim order = KeyLiveOrder("LEG-84", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmManuCutList)(Open("Process Lists"))
+        ExplodeListed(f, "INTERNAL", internal)
+        ExplodeListed(f, "NORMAL", order)
+        s.Boxes.Run(Sub() Session.Reveal(f.lvCutList))
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Clicking(f.btBin))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        s.Boxes.Run(Sub() f.cbType.SelectedItem = "INTERNAL")
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Clicking(f.btBin))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
+
     ' Capacity Forecast's Settings save a query of the product types and order types picked; a
     ' query still named "New Query" is refused.
     <Fact>
@@ -1031,5 +1091,70 @@ Public Class ManufacturingJobs
         Dim sent = Rows("SELECT BATCHNO FROM s3SAWLIST s JOIN agMACHINES m ON m.sSYSMACHINES = s.SAW WHERE s.PART = ? AND s.QTY = 3 AND s.CUTSTATUS = 1 AND RTRIM(m.sMNAME) = ?", Id("SH500"), "Panel Saw").Except({panelBatch}).Single()
         Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+    End Sub
+
+    ' New Process List's Send, on the normal orders' list, sends and takes off the parts of the
+    ' normal order only: an internal order of the same part and colour, exploded from the internal
+    ' orders' list, keeps its parts to process and is not linked to the batch, until it is sent
+    ' from its own list. (Two units each, so that the Panel Saw's batches of three shelves stay
+    ' the other tests'.)
+    <Fact>
+    Public Sub NewProcessListSendsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of two tall units (three shelves each), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-71", "INTERNAL", "TU500", "2")
+        Dim order = KeyLiveOrder("LEG-72", "NORMAL", "TU500", "2")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        Dim explode = Sub(type As String, o As Integer)
+                          s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
+                          s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+                          f.GVorders.ClearSelection()
+                          f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.ToString))
+                          Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+                      End Sub
+        Dim send = Function(type As String)
+                       s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
+                       s.Boxes.Run(Sub() f.cbi1.Checked = True)
+                       Dim part = Enumerable.Range(0, f.GVcutlist.RowCount).Single(Function(i) Convert.ToString(f.GVcutlist.GetRowCellValue(i, "PARTID")) = Id("SH500").ToString)
+                       Assert.Equal("6", Convert.ToString(f.GVcutlist.GetRowCellValue(part, "QTY")))
+                       Pick(f.SawToSendDropDown, "Panel Saw")
+                       Dim before = Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST")
+                       Assert.Empty(s.Saying(Sub() f.tbsendtosaw.PerformClick()))
+                       Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
+                   End Function
+        explode("INTERNAL", internal)
+        explode("NORMAL", order)
+        Dim sent = send("NORMAL")
+        Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|6"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        sent = send("INTERNAL")
+        Assert.Equal({internal.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
+    End Sub
+
+    ' Its Bin Selected List (Yes), on the normal orders' list, takes off the parts of the normal
+    ' order only; the internal order's parts of the same part and colour go when its own list is
+    ' binned.
+    <Fact>
+    Public Sub NewProcessListBinsOnlyTheListedOrdersParts()
+        ' An internal and a normal order of a tall unit (three shelves), keyed and taken live.
+        Dim internal = KeyLiveOrder("LEG-73", "INTERNAL", "TU500", "1")
+        Dim order = KeyLiveOrder("LEG-74", "NORMAL", "TU500", "1")
+        Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
+        For Each o In {New With {.Type = "INTERNAL", .Order = internal}, New With {.Type = "NORMAL", .Order = order}}
+            s.Boxes.Run(Sub() f.cbtype.SelectedItem = o.Type)
+            s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+            f.GVorders.ClearSelection()
+            f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.Order.ToString))
+            Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+        Next
+        s.Boxes.Run(Sub() f.cbi1.Checked = True)
+        s.Boxes.Run(Sub() Session.Reveal(f.btchkedtobin))
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Saying(Sub() f.btchkedtobin.PerformClick()))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
+        Assert.Equal({white & "|" & Id("SH500") & "|3"}, Rows("SELECT COLORID, PARTID, SUM(QTY) FROM s3ORDERBOM WHERE ORDERID = ? GROUP BY COLORID, PARTID", internal))
+        s.Boxes.Run(Sub() f.cbtype.SelectedItem = "INTERNAL")
+        Assert.Equal({"Are you sure this is a distructive change"}, s.Saying(Sub() f.btchkedtobin.PerformClick()))
+        Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", internal))
     End Sub
 End Class
