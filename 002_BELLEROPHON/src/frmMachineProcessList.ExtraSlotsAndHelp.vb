@@ -18,16 +18,12 @@ Partial Public Class frmMachineProcessList
             For x As Long = 0 To GVcutlist.RowCount - 1
                 ' OleDb parameters are positional, so the AddWithValue order must match the ?
                 ' placeholders: COLORID first, then PARTID, then the list's order filter.
-                s3SQLq = "DELETE FROM s3ORDERBOM WHERE COLORID=? AND PARTID=? AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & If(cbbatchall.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
+                s3SQLq = "DELETE FROM s3ORDERBOM WHERE COLORID=? AND PARTID=?" & ListedOrders()
                 s3Command.CommandText = s3SQLq
                 s3Command.Parameters.Clear()
                 s3Command.Parameters.AddWithValue("COLORID", GVcutlist.GetRowCellValue(x, "COLORID"))
                 s3Command.Parameters.AddWithValue("PARTID", GVcutlist.GetRowCellValue(x, "PARTID"))
-                s3Command.Parameters.AddWithValue("sACTDATE", MyDate.AddDays((ReturnWeeks() + 1) * 7).Date)
-                s3Command.Parameters.AddWithValue("ORDPROGRESS", s3GBCode.cnstAMENDOVER)
-                s3Command.Parameters.AddWithValue("ORDSTATUS", s3GBCode.cnstLIVEORDER)
-                s3Command.Parameters.AddWithValue("sLEVEL1", getKBBType())
-                If cbbatchall.Checked = False Then s3Command.Parameters.AddWithValue("lDESC", cbtype.Text)
+                AddListedOrders(s3Command)
                 Try
                     s3Command.ExecuteScalar()
                 Catch ex As Exception

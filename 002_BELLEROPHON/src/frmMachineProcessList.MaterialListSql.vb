@@ -195,6 +195,22 @@ Partial Public Class frmMachineProcessList
         End Try
     End Sub
 
+    ' The orders the cut list was drawn from (RefreshCutList's delivery cutoff, live status,
+    ' amend-over progress, product type and, unless all colours are batched, order type), as a
+    ' condition on ORDERID for the statements that send or bin the list. AddListedOrders gives its
+    ' values, after the statement's own, in the order of its ?s.
+    Private Function ListedOrders() As String
+        Return " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & If(cbbatchall.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
+    End Function
+
+    Private Sub AddListedOrders(ByVal myCommand As OleDb.OleDbCommand)
+        myCommand.Parameters.AddWithValue("@sACTDATE", MyDate.AddDays((ReturnWeeks() + 1) * 7).Date)
+        myCommand.Parameters.AddWithValue("@ORDPROGRESS", s3GBCode.cnstAMENDOVER)
+        myCommand.Parameters.AddWithValue("@ORDSTATUS", s3GBCode.cnstLIVEORDER)
+        myCommand.Parameters.AddWithValue("@sLEVEL1", getKBBType())
+        If cbbatchall.Checked = False Then myCommand.Parameters.AddWithValue("@lDESC", cbtype.Text)
+    End Sub
+
     Private Function ReturnSQL(ByVal sDATES As String, ByVal sCOLORS As String, ByVal sMaterial As String, ByVal sTYPE As String, ByVal sORDTYPE As String, ByVal bAll As Boolean) As String
 
         Dim sSQL As String = ""

@@ -281,15 +281,10 @@ Partial Public Class frmMachineProcessList
 
             Next RECO
 
-            ' Only the orders the cut list was drawn from (RefreshCutList's delivery cutoff, product
-            ' type and, unless all colours are batched, order type) are linked to the batch and
-            ' give up their BOM lines. Both statements below take these values in this order.
-            Dim sListed As String = " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & If(cbbatchall.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
-            mycBomCommand.Parameters.AddWithValue("@sACTDATE", MyDate.AddDays((ReturnWeeks() + 1) * 7).Date)
-            mycBomCommand.Parameters.AddWithValue("@ORDPROGRESS", s3GBCode.cnstAMENDOVER)
-            mycBomCommand.Parameters.AddWithValue("@ORDSTATUS", s3GBCode.cnstLIVEORDER)
-            mycBomCommand.Parameters.AddWithValue("@sLEVEL1", getKBBType())
-            If cbbatchall.Checked = False Then mycBomCommand.Parameters.AddWithValue("@lDESC", cbtype.Text)
+            ' Only the orders the cut list was drawn from are linked to the batch and give up their
+            ' BOM lines: both statements below end with that condition and take its values.
+            Dim sListed As String = ListedOrders()
+            AddListedOrders(mycBomCommand)
 
             For RECO = 0 To GVcutlist.RowCount - 1
                 If failedRows.Contains(RECO) Then Continue For

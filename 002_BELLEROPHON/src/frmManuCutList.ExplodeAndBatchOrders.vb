@@ -358,14 +358,10 @@ Partial Public Class frmManuCutList
                 ' The tags hold the colour and part ids. The s3ORDERBOM rows for that colour and
                 ' part are deleted for the orders the list was drawn from only (as Send), and
                 ' failed rows are skipped. The list's filter values follow in the order of the ?s.
-                q = "DELETE FROM s3ORDERBOM WHERE COLORID=" & item.SubItems(0).Tag.ToString & " AND PARTID=" & item.SubItems(1).Tag.ToString & " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & IIf(cbBatchAll.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
+                q = "DELETE FROM s3ORDERBOM WHERE COLORID=" & item.SubItems(0).Tag.ToString & " AND PARTID=" & item.SubItems(1).Tag.ToString & ListedOrders()
                 command.CommandText = q
                 command.Parameters.Clear()
-                command.Parameters.AddWithValue("?", MyDate.AddDays((ReturnWeeks() + 1) * 7).Date)
-                command.Parameters.AddWithValue("?", s3GBCode.cnstAMENDOVER)
-                command.Parameters.AddWithValue("?", s3GBCode.cnstLIVEORDER)
-                command.Parameters.AddWithValue("?", getKBBType())
-                If cbBatchAll.Checked = False Then command.Parameters.AddWithValue("?", UCase(cbType.Text))
+                AddListedOrders(command)
                 Try
                     command.ExecuteScalar()
                 Catch ex As Exception

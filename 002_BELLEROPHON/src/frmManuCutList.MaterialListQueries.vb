@@ -267,6 +267,23 @@ Partial Public Class frmManuCutList
     ''' <summary>
     ''' Builds the cut-list query for globGroupdispType. Any other value returns an empty string.
     ''' </summary>
+    ' The orders the cut list was drawn from (RefreshCutList's delivery cutoff, live status,
+    ' amend-over progress, product type and, unless all colours are batched, order type: its
+    ' constant is the SYSID of that name), as a condition on ORDERID for the statements that send
+    ' or bin the list. AddListedOrders gives its values, after the statement's own, in the order of
+    ' its ?s.
+    Private Function ListedOrders() As String
+        Return " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & IIf(cbBatchAll.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
+    End Function
+
+    Private Sub AddListedOrders(ByVal myCommand As OleDb.OleDbCommand)
+        myCommand.Parameters.AddWithValue("?", MyDate.AddDays((ReturnWeeks() + 1) * 7).Date)
+        myCommand.Parameters.AddWithValue("?", s3GBCode.cnstAMENDOVER)
+        myCommand.Parameters.AddWithValue("?", s3GBCode.cnstLIVEORDER)
+        myCommand.Parameters.AddWithValue("?", getKBBType())
+        If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", UCase(cbType.Text))
+    End Sub
+
     Private Function ReturnSQL(ByVal sDATES As String, ByVal sCOLORS As String, _
             ByVal sMaterial As String, _
             ByVal sTYPE As String, _

@@ -105,19 +105,9 @@ Partial Public Class frmManuCutList
         ' This loop starts only after every saw row is in. In each row the batch link is made
         ' before the delete, because the link is selected from the s3ORDERBOM rows that the delete
         ' then removes.
-        ' Only the orders the cut list was drawn from (RefreshCutList's delivery cutoff, product
-        ' type and, unless all colours are batched, order type: its constant is the SYSID of that
-        ' name) are linked to the batch and give up their BOM lines. addListed adds these values
-        ' after each statement's own parameters.
-        Dim sListed As String = " AND ORDERID IN (SELECT s3ORDERS.SYSID FROM s3ORDERS INNER JOIN s3ORDERINFO ON s3ORDERS.SYSID = s3ORDERINFO.sORDERID INNER JOIN s3ORDERTYPE ON s3ORDERS.SYSID = s3ORDERTYPE.sORDID WHERE s3ORDERINFO.sACTDATE<? AND s3ORDERS.ORDPROGRESS>=? AND s3ORDERS.ORDSTATUS=? AND s3ORDERTYPE.sLEVEL1=?" & IIf(cbBatchAll.Checked, "", " AND s3ORDERTYPE.sLEVEL3=(SELECT SYSID FROM s3ORDERTYPELEVEL3 WHERE lDESC=?)") & ")"
-        Dim listedDate As Date = MyDate.AddDays((ReturnWeeks() + 1) * 7).Date
-        Dim addListed = Sub()
-                            myCommand.Parameters.AddWithValue("?", listedDate)
-                            myCommand.Parameters.AddWithValue("?", s3GBCode.cnstAMENDOVER)
-                            myCommand.Parameters.AddWithValue("?", s3GBCode.cnstLIVEORDER)
-                            myCommand.Parameters.AddWithValue("?", getKBBType())
-                            If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", UCase(cbType.Text))
-                        End Sub
+        ' Only the orders the cut list was drawn from are linked to the batch and give up their BOM
+        ' lines: each statement below ends with that condition and takes its values after its own.
+        Dim sListed As String = ListedOrders()
         For Each myItem In lvCutList.Items
             If failedItems.Contains(myItem) Then Continue For
             Dim myCOLOR As String = myItem.SubItems(0).Tag.ToString
@@ -133,7 +123,7 @@ Partial Public Class frmManuCutList
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(3).Text)
             If cbBatchAll.Checked = False Then myCommand.Parameters.AddWithValue("?", myCOLOR)
             myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
-            addListed()
+            AddListedOrders(myCommand)
             Try
                 myCommand.ExecuteScalar()
             Catch exp As Exception
@@ -147,7 +137,7 @@ Partial Public Class frmManuCutList
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", myCOLOR)
                 myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
-                addListed()
+                AddListedOrders(myCommand)
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
@@ -159,7 +149,7 @@ Partial Public Class frmManuCutList
                 myCommand.CommandText = mySql
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("?", myItem.SubItems(1).Tag)
-                addListed()
+                AddListedOrders(myCommand)
                 Try
                     myCommand.ExecuteScalar()
                 Catch exp As Exception
