@@ -830,13 +830,9 @@ Public Class frmTargets
             bProd = True
         Next
 
+        ' Each group closes itself and opens the next one, as the status group does.
         If bProd Then
             sSQL = Mid(sSQL, 1, sSQL.Length - 3) & ") "
-        End If
-
-        ' Each group above closes itself (the status group also opens the next one), so only the
-        ' product group still needs the level group opened after it.
-        If bProd Then
             sSQL += " AND ( "
         End If
 
