@@ -1093,6 +1093,15 @@ Public Class ManufacturingJobs
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
     End Sub
 
+    ' New Process List's Explode of an order from the list of its order type (picked in the type box).
+    Private Sub ExplodeListed(ByVal f As frmMachineProcessList, ByVal type As String, ByVal order As Integer)
+        s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
+        s.Boxes.Run(Sub() f.btrefresh.PerformClick())
+        f.GVorders.ClearSelection()
+        f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = order.ToString))
+        Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
+    End Sub
+
     ' New Process List's Send, on the normal orders' list, sends and takes off the parts of the
     ' normal order only: an internal order of the same part and colour, exploded from the internal
     ' orders' list, keeps its parts to process and is not linked to the batch, until it is sent
@@ -1104,13 +1113,6 @@ Public Class ManufacturingJobs
         Dim internal = KeyLiveOrder("LEG-71", "INTERNAL", "TU500", "2")
         Dim order = KeyLiveOrder("LEG-72", "NORMAL", "TU500", "2")
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
-        Dim explode = Sub(type As String, o As Integer)
-                          s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
-                          s.Boxes.Run(Sub() f.btrefresh.PerformClick())
-                          f.GVorders.ClearSelection()
-                          f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.ToString))
-                          Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
-                      End Sub
         Dim send = Function(type As String)
                        s.Boxes.Run(Sub() f.cbtype.SelectedItem = type)
                        s.Boxes.Run(Sub() f.cbi1.Checked = True)
@@ -1121,8 +1123,8 @@ Public Class ManufacturingJobs
                        Assert.Empty(s.Saying(Sub() f.tbsendtosaw.PerformClick()))
                        Return Rows("SELECT DISTINCT BATCHNO FROM s3SAWLIST").Except(before).Single()
                    End Function
-        explode("INTERNAL", internal)
-        explode("NORMAL", order)
+        ExplodeListed(f, "INTERNAL", internal)
+        ExplodeListed(f, "NORMAL", order)
         Dim sent = send("NORMAL")
         Assert.Equal({order.ToString}, Rows("SELECT DISTINCT ORDERID FROM s3ORDERBATCH WHERE BATCHNO = ?", sent))
         Assert.Empty(Rows("SELECT QTY FROM s3ORDERBOM WHERE ORDERID = ?", order))
@@ -1141,13 +1143,8 @@ Public Class ManufacturingJobs
         Dim internal = KeyLiveOrder("LEG-73", "INTERNAL", "TU500", "1")
         Dim order = KeyLiveOrder("LEG-74", "NORMAL", "TU500", "1")
         Dim f = Session.Find(Of frmMachineProcessList)(Open("New Process List", "Process List"))
-        For Each o In {New With {.Type = "INTERNAL", .Order = internal}, New With {.Type = "NORMAL", .Order = order}}
-            s.Boxes.Run(Sub() f.cbtype.SelectedItem = o.Type)
-            s.Boxes.Run(Sub() f.btrefresh.PerformClick())
-            f.GVorders.ClearSelection()
-            f.GVorders.SelectRow(Enumerable.Range(0, f.GVorders.RowCount).Single(Function(i) Convert.ToString(f.GVorders.GetRowCellValue(i, "Order No")) = o.Order.ToString))
-            Assert.Equal({"Complete"}, s.Saying(Sub() f.btnExplodeOrders.PerformClick()))
-        Next
+        ExplodeListed(f, "INTERNAL", internal)
+        ExplodeListed(f, "NORMAL", order)
         s.Boxes.Run(Sub() f.cbi1.Checked = True)
         s.Boxes.Run(Sub() Session.Reveal(f.btchkedtobin))
         Assert.Equal({"Are you sure this is a distructive change"}, s.Saying(Sub() f.btchkedtobin.PerformClick()))
