@@ -406,4 +406,25 @@ Public Class CrmJobs
         t.lvProd.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Worktops").Checked = True
         Assert.Equal({"0"}, s.Clicking(t.Button2))
     End Sub
+
+    ' Performance Targets lists on its Divisions page the division targets of the year it opens on
+    ' (the year of today's period), as its Update saved them.
+    <Fact>
+    Public Sub PerformanceTargetsListsTheDivisionTargetsOfItsYear()
+        ' (thirteen four-week periods of this year, today in the second: no screen of this edition enters them)
+        For p = 1 To 13
+            Dim start = Today.AddDays(28 * (p - 2))
+            s.Sql("INSERT INTO s3ACCOUNTPERIODS (SYSID, PYEAR, PPERIODNO, PPERIODSTART, PPERIODEND) VALUES (?, ?, ?, ?, ?)",
+                  960000 + p, Today.Year.ToString(), p, start.ToString("MM/dd/yyyy H:mm"), start.AddDays(28).AddMinutes(-1).ToString("MM/dd/yyyy H:mm"))
+        Next
+        Dim t = Session.Find(Of frmTargets)(s.OpenFresh("Analysis", "Performance Targets"))
+        t.tbName.Text = "Retail push" : t.tbTarget.Text = "1300"
+        Assert.Empty(s.Clicking(t.btNew))
+        t.dgvEdit.Rows(0).Cells(2).Value = 100.0
+        s.Boxes.Run(Sub() Session.Invoke(t.dgvEdit, "OnCellEndEdit", New DataGridViewCellEventArgs(2, 0)))
+        t.cbSub.Text = "Retail"
+        Assert.Equal({"Updated target successfully"}, s.Clicking(t.btUpdate))
+        t = Session.Find(Of frmTargets)(s.OpenFresh("Analysis", "Performance Targets"))
+        Assert.Equal("Retail push", CStr(t.dgvDiv.Rows(0).Cells(1).Value))
+    End Sub
 End Class
