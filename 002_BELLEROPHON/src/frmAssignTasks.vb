@@ -42,7 +42,7 @@ Public Class frmAssignTasks
         Dim rsTasks As New ADODB.Recordset
         rsTasks.ActiveConnection = myDad.myConnection
         rsTasks.Open(strSQL)
-        rsTasks.MoveNext()
+        If Not rsTasks.EOF Then rsTasks.MoveNext()
         Do Until rsTasks.EOF
             rsTasks.MoveNext()
         Loop
