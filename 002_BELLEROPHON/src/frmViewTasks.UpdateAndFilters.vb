@@ -86,7 +86,7 @@ Partial Public Class frmViewTasks
                         TextEdit1.Text = "The above child task has now been activated."
                         Dim insertedTaskRST As New ADODB.Recordset
                         insertedTaskRST.ActiveConnection = myDad.myConnection
-                        insertedTaskRST.Open("select userID, staskname, email, forename, surname from agtaskassign tas, s3staff, agtaskadmin tad where tas.systaskadmin = tad.systaskadmin and sysStaffID = sysID and systaskassign = " & parentTask)
+                        insertedTaskRST.Open("select userID, staskname, email, forename, surname, assigndate from agtaskassign tas, s3staff, agtaskadmin tad where tas.systaskadmin = tad.systaskadmin and sysStaffID = sysID and systaskassign = " & parentTask)
                         If Not insertedTaskRST.EOF Then
                             insertedTaskRST.MoveFirst()
                             SystemALERT(myDad, insertedTaskRST.Fields("userID").Value, "The task " & (insertedTaskRST.Fields("staskname").Value).ToString.ToUpper & " that has been assigned to you has been opened. Details should be in your alert calendar on date " & dtCompDate.DateTime.ToString.ToUpper)
