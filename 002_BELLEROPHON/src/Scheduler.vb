@@ -339,8 +339,9 @@ Public Class Scheduler
         UpdateSched()
     End Sub
 
-    ' Joined to each box only: pTop and pMain cover the control, so .NET never raises its own
-    ' MouseEnter, while Mono raises it as the pointer enters a child (and the control has no Tag).
+    ' These and evMouseClick are joined to each box only, as they read the box's Tag and the
+    ' control has none: pTop and pMain cover the control, so .NET never raises its own MouseEnter,
+    ' while Mono raises it as the pointer enters a child.
     Private Sub evMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim sName As String = "b" + sender.tag.ToString
 
@@ -366,7 +367,7 @@ Public Class Scheduler
     Event boxClick As BoxNumber ' Define the Event
     ' Raise a click event on the parent
 
-    Private Sub evMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseUp
+    Private Sub evMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
 
         Dim sName As String = "d" + sender.tag.ToString
 

@@ -865,6 +865,16 @@ Public Class HelpdeskJobs
         Assert.Equal({mouse, server}, shown())
     End Sub
 
+    ' Customer Services > Log Scheduler: the mouse released over the calendar itself (not a day's
+    ' box) selects nothing and raises no error.
+    <Fact>
+    Public Sub LogSchedulerTakesAReleaseOutsideTheBoxes()
+        Dim f = Session.Find(Of frmCustServSched)(s.OpenBehindGate("Customer Services", "Log Scheduler"))
+        Dim selected = f.CustServSched.SelectedDate
+        Assert.Empty(s.Saying(Sub() Session.Invoke(f.CustServSched, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))))
+        Assert.Equal(selected, f.CustServSched.SelectedDate)
+    End Sub
+
     ' Help Desk's Management page counts each user's jobs for the period: here two more of Bob's,
     ' logged on Help Desk, one still open and past its date, one completed today on time (Update,
     ' COMPLETED, Save Changes).
