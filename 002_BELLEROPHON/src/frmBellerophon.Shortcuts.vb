@@ -189,18 +189,19 @@ Partial Public Class frmBellerophon
                 Me.xtcMain.TabPages.Add(newTP)
                 Me.xtcMain.SelectedTabPage = newTP
                 'run formstart if it exists - otherwise run frminit
+                ' Only a missing routine moves on to the next; one that throws lands in the outer catch.
                 Try
                     myForm.FormStart()
-                Catch
+                Catch ex As MissingMemberException
                     Try
                         myForm.FormLoad()
-                    Catch
+                    Catch ex2 As MissingMemberException
                         Try
                             myForm.initpage()
-                        Catch
+                        Catch ex3 As MissingMemberException
                             Try
                                 myForm.frminit()
-                            Catch
+                            Catch ex4 As MissingMemberException
                             End Try
                         End Try
                     End Try
