@@ -157,8 +157,9 @@ Public Class frmPeriodAdmin
                         Else
 
                             ' AndAlso reads cmbExtraWeekPeriod only when the 5th week box is
-                            ' checked, so it may be left empty otherwise.
-                            If ch5thWeek.Checked AndAlso x = CInt(cmbExtraWeekPeriod.Text) Then
+                            ' checked, so it may be left empty otherwise. With no year ticked for
+                            ' the extra week, the period is an ordinary four-week one.
+                            If ch5thWeek.Checked AndAlso x = CInt(cmbExtraWeekPeriod.Text) AndAlso chLBExtraWeekYears.CheckedItems.Count > 0 Then
                                 Dim y5 As Integer = 0
                                 For y5 = 0 To chLBExtraWeekYears.CheckedItems.Count - 1
                                     If ey = chLBExtraWeekYears.CheckedItems(y5) Or sSysYearEnd = chLBExtraWeekYears.CheckedItems(y5) Then

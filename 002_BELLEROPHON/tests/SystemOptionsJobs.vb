@@ -332,6 +332,22 @@ Public Class SystemOptionsJobs
         Assert.Equal(New Date(2042, 1, 12, 23, 59, 0), CDate(ends.Fields(0).Value))
     End Sub
 
+    ' Period Admin: a 5th week in period 13 with no year ticked for it: period 13 is an ordinary
+    ' four-week one, ending 364 days after the start at 23:59.
+    <Fact>
+    Public Sub PeriodAdminKeepsFourWeeksWhenNoYearIsTickedForTheFifthWeek()
+        Dim f As New frmPeriodAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        s.Boxes.Run(Sub() f.popCombos())
+        f.dtStartDate.DateTime = New Date(2061, 1, 3)
+        f.cmbNumPeriods.Text = "13"
+        f.ch5thWeek.Checked = True
+        f.cmbExtraWeekPeriod.Text = "13"
+        f.dtExtraWeek.DateTime = New Date(2062, 1, 2)
+        Assert.Equal({"Periods have now been setup."}, s.Saying(Sub() Session.Click(f.SimpleButton1)))
+        Dim ends = s.Sql("SELECT PPERIODEND FROM agACCOUNTPERIODS WHERE PYEAR = ? AND PPERIODNO = 13", "2061/2062")
+        Assert.Equal(New Date(2062, 1, 1, 23, 59, 0), CDate(ends.Fields(0).Value))
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
