@@ -201,12 +201,13 @@ Public Class frmPeriodAdmin
                     ElseIf intPeriod = "Monthly" Then
                         ' The length comes from the month the period starts in. A previous end at
                         ' 23:59 on a month's last day, plus a 30-day month, ends at 23:59 on that
-                        ' month's last day.
+                        ' month's last day. The first period's base is the start date at
+                        ' midnight, so it starts there and ends one minute earlier, at 23:59.
                         tempapp.Start = sSysDate.AddMinutes(1)
                         tempapp.End = sSysDate.AddDays(DateTime.DaysInMonth(tempapp.Start.Year, tempapp.Start.Month))
-                        If x = 1 And numrows = 0 Then
+                        If x = 1 And sSysDate = dtStartDate.DateTime.Date Then
                             tempapp.Start = dtStartDate.DateTime
-                            tempapp.End = tempapp.End
+                            tempapp.End = tempapp.End.AddMinutes(-1)
                         End If
                     End If
                     sSysMonth = sSysMonth + 1

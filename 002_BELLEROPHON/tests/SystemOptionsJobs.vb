@@ -348,6 +348,22 @@ Public Class SystemOptionsJobs
         Assert.Equal(New Date(2062, 1, 1, 23, 59, 0), CDate(ends.Fields(0).Value))
     End Sub
 
+    ' Period Admin: twelve monthly periods from the first of January end at 23:59 on each month's
+    ' last day.
+    <Fact>
+    Public Sub PeriodAdminEndsMonthlyPeriodsOnTheMonthsLastDay()
+        Dim f As New frmPeriodAdmin With {.myDad = s.Main, .TopLevel = False, .Visible = True}
+        s.Boxes.Run(Sub() f.popCombos())
+        f.dtStartDate.DateTime = New Date(2071, 1, 1)
+        f.cmbNumPeriods.Text = "12"
+        Assert.Equal("Monthly", f.cmbIntervals.Text)
+        Assert.Equal({"Periods have now been setup."}, s.Saying(Sub() Session.Click(f.SimpleButton1)))
+        Dim ends = s.Sql("SELECT PPERIODEND FROM agACCOUNTPERIODS WHERE PYEAR = ? AND PPERIODNO IN (1, 12) ORDER BY PPERIODNO", "2071/2072")
+        Assert.Equal(New Date(2071, 1, 31, 23, 59, 0), CDate(ends.Fields(0).Value))
+        ends.MoveNext()
+        Assert.Equal(New Date(2071, 12, 31, 23, 59, 0), CDate(ends.Fields(0).Value))
+    End Sub
+
     ' PDA User Setup (which this edition hides) makes the user a PDA user, with settings of their own.
     <Fact>
     Public Sub PdaUserSetupMakesAUserAPdaUser()
