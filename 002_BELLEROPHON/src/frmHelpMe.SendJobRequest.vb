@@ -147,9 +147,9 @@ Partial Public Class frmHelpMe
             Try
                 Dim AddV As Long
                 Dim rs As New ADODB.Recordset
-                ' sWHERE goes straight after WHERE, so at least one combo or checked list must
-                ' exist on the form for this query to run.
-                qString = "SELECT SYSHELPDESKSUB FROM agHELPDESKSUB WHERE " & sWHERE
+                ' sWHERE goes straight after WHERE; with no combo or ticked item it is empty,
+                ' and 1=0 stands in for it, so the query finds no rows and the job is still logged.
+                qString = "SELECT SYSHELPDESKSUB FROM agHELPDESKSUB WHERE " & If(isFirstW, "1=0", sWHERE)
                 rs.Open(qString, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset)
                 If rs.RecordCount > 0 Then
                     rs.MoveFirst()
