@@ -405,7 +405,7 @@ Public Class frmStockBookInOut
             If CheckLocExists(sStockID, gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString, sRangeColID) = True Then
                 'Update existing location
                 Try
-                    UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION + " & sQty, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString)
+                    UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION + " & sQty, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString & " AND sCOLOURID=" & sRangeColID)
                 Catch ex As Exception
                     cMsgBoxOK("Ok", "Error updating the location level.", "Error", False, False)
                 End Try

@@ -179,6 +179,33 @@ Public Class StockJobs
         Return f
     End Function
 
+    ' On an open Stock Book In/Out, qty of the item's given range booked in at a location, every
+    ' location listed (the "Only Show Locations Assigned to Item" tick the range's focus sets, taken off).
+    Private Sub BookInRange(ByVal f As frmStockBookInOut, ByVal range As String, ByVal location As String, ByVal qty As Integer)
+        f.gvRangeCol.FocusedRowHandle = Enumerable.Range(0, f.gvRangeCol.RowCount).Single(Function(i) CStr(f.gvRangeCol.GetRowCellValue(i, "Range")) = range)
+        Tick(f.chkboxShowLocsForItem)
+        f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = location)
+        f.txtQty.Value = qty
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
+    End Sub
+
+    ' A further range (Ranges) added to an item on the Stock Records Ranges tab, as
+    ' StockItemWithARange adds its first.
+    Private Sub AnotherRange(ByVal code As String, ByVal range As String)
+        Dim r = Session.Find(Of frmRanges)(s.OpenFresh(Stock, "Ranges"))
+        r.txtRangeName.Text = range
+        s.Picking(Sub() r.btLUPriceGroup.PerformClick())
+        s.Picking(Sub() r.btLUCatType.PerformClick())
+        Assert.Equal({"Add the New Range Details?", "The New Range was Added successfully."}, s.Saying(Sub() r.btAddRange.PerformClick()))
+        Dim f = FindItem(code)
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow(range, Sub() s.Clicking(f.btAddRange)))
+    End Sub
+
+    ' What an item's ranges hold at a location, in the order of the ranges given.
+    Private Function AtLocation(ByVal stockId As Integer, ByVal location As String, ByVal ranges As String()) As IEnumerable(Of String)
+        Return ranges.Select(Function(r) s.Scalar("SELECT l.sNOATLOCATION FROM s3STOCKLOCLEVEL l JOIN s3STOCKLOCATIONS b ON b.SYSID = l.sLOCATIONID WHERE l.sSTOCKID = ? AND l.sCOLOURID = ? AND b.BASE = ?", stockId, RangeId(r), location)).ToList()
+    End Function
+
     ' The moves logged for an item, oldest first: type and quantity, and the levels before and after.
     Private Function Moves(ByVal stockId As Integer) As List(Of String)
         Dim rs = s.Sql("SELECT y.sDESC, t.QTY, t.CURRQTYB, t.CURRQTYA, t.ORDQTYB, t.ORDQTYA, t.unAllocQTYB, t.unAllocQTYA FROM agSTOCKTRANSACTION t JOIN agSTOCKTRANSACTIONTYPE y ON y.SYSSTOCKTRANSACTIONTYPE = t.MOVETYPE WHERE t.STOCKID = ? ORDER BY t.sysSTOCKTRANSACTION", stockId)
@@ -484,6 +511,18 @@ Public Class StockJobs
         Assert.Equal("3", s.Scalar("SELECT sNOATLOCATION FROM s3STOCKLOCLEVEL WHERE sSTOCKID = ?", id))
         Assert.Equal({"BOOK IN 5: current 0 -> 5, on order 0 -> 0, unallocated 0 -> 0",
                       "BOOK OUT -2: current 5 -> 3, on order 0 -> 0, unallocated 0 -> 0"}, Moves(id))
+    End Sub
+
+    ' Stock Book In/Out books one range of an item in at a location that holds another of its ranges
+    ' too: only that range's stock there changes.
+    <Fact>
+    Public Sub StockBookInOutBooksInOneRangeOfSeveralAtALocation()
+        Dim id = StockItemWithARange(93, "SHELF2", "Alder")
+        AnotherRange("SHELF2", "Birch")
+        Dim f = BookIn("SHELF2", "BINSHELF2", 5)
+        BookInRange(f, "Birch", "BINSHELF2", 3)
+        BookInRange(f, "Alder", "BINSHELF2", 2)
+        Assert.Equal({"7", "3"}, AtLocation(id, "BINSHELF2", {"Alder", "Birch"}))
     End Sub
 
     ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
