@@ -668,13 +668,13 @@ Public Class frmStockBookInOut
                 If CheckLocExists(sStockID, gvAllLocations.GetRowCellValue(gvAllLocations.FocusedRowHandle, "LOCID").ToString, sRangeColID) = True Then
                     'Remove existing qty from one location
                     Try
-                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION - " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString)
+                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION - " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString & " AND sCOLOURID=" & sRangeColID)
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error removing the location level.", "Error", False, False)
                     End Try
                     'Amend the other location
                     Try
-                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION + " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvAllLocations.GetRowCellValue(gvAllLocations.FocusedRowHandle, "LOCID").ToString)
+                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION + " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvAllLocations.GetRowCellValue(gvAllLocations.FocusedRowHandle, "LOCID").ToString & " AND sCOLOURID=" & sRangeColID)
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error updating the location level.", "Error", False, False)
                     End Try
@@ -687,7 +687,7 @@ Public Class frmStockBookInOut
                     Try
                         ' The source is reduced first, then the new destination row is inserted
                         ' with the moved quantity.
-                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION - " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString)
+                        UpdateData("s3STOCKLOCLEVEL", "sNOATLOCATION", "sNOATLOCATION - " & sQtyMove, "sSTOCKID=" & sStockID & " AND sLOCATIONID=" & gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "LOCID").ToString & " AND sCOLOURID=" & sRangeColID)
                     Catch ex As Exception
                         cMsgBoxOK("Ok", "Error removing the location level.", "Error", False, False)
                     End Try

@@ -525,6 +525,35 @@ Public Class StockJobs
         Assert.Equal({"7", "3"}, AtLocation(id, "BINSHELF2", {"Alder", "Birch"}))
     End Sub
 
+    ' Stock Book In/Out moves one range of an item, from a location that holds another of its ranges
+    ' too, to a second location twice (where it has none, then where it has some): only that range's
+    ' stock moves.
+    <Fact>
+    Public Sub StockBookInOutMovesOneRangeOfSeveralBetweenLocations()
+        Dim id = StockItemWithARange(94, "SHELF3", "Cedar")
+        AnotherRange("SHELF3", "Larch")
+        Dim l = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
+        l.tbBase.Text = "BAYSHELF3"
+        l.tbRow.Text = "2"
+        l.tbRack.Text = "A"
+        l.tbBay.Text = "1"
+        Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
+        Dim f = BookIn("SHELF3", "BINSHELF3", 5)
+        BookInRange(f, "Larch", "BINSHELF3", 4)
+        BookInRange(f, "Larch", "BAYSHELF3", 1)
+        f.gvRangeCol.FocusedRowHandle = 0   ' Cedar
+        Tick(f.chkboxFromLocToLoc)
+        Tick(f.chkboxShowLocsForItem1)   ' every location as the destination
+        For Each qty In {2, 1}
+            f.gvLocations.FocusedRowHandle = Enumerable.Range(0, f.gvLocations.RowCount).Single(Function(i) CStr(f.gvLocations.GetRowCellValue(i, "BASE")) = "BINSHELF3")
+            f.gvAllLocations.FocusedRowHandle = Enumerable.Range(0, f.gvAllLocations.RowCount).Single(Function(i) CStr(f.gvAllLocations.GetRowCellValue(i, "BASE")) = "BAYSHELF3")
+            f.txtQtyMove.Value = qty
+            Assert.Empty(s.Saying(Sub() f.btnMoveItems.PerformClick()))
+        Next
+        Assert.Equal({"2", "4"}, AtLocation(id, "BINSHELF3", {"Cedar", "Larch"}))
+        Assert.Equal({"3", "1"}, AtLocation(id, "BAYSHELF3", {"Cedar", "Larch"}))
+    End Sub
+
     ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
     ' StockTransactionsLast): Book In/Out's, Goods In's and Stock Take's, each with its type,
     ' quantity, range and the current level before and after it; a search by user name finds them.
