@@ -41,10 +41,10 @@ Partial Public Class frmStockVals
         If flagMadeIn Then
             result = "Current (£)"
         Else
-            ' The index order must follow the radio items. Any other index leaves result empty,
-            ' and that empty text becomes the value column's name.
+            ' The index order must follow the radio items. With no method chosen, current cost
+            ' is the default.
             Select Case rgValMethod.SelectedIndex
-                Case 0 : result = "Current (£)"
+                Case -1, 0 : result = "Current (£)"
                 Case 1 : result = "Average (£)"
                 Case 2 : result = "FIFO (£)"
                 Case 3 : result = "FILO (£)"
