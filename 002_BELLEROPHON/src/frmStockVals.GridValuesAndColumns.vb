@@ -83,11 +83,11 @@ Partial Public Class frmStockVals
         rsCurr.ActiveConnection = myDad.myConnection
         objCommand.Connection = myDad.myOleConnection
         Select Case calcType
-            Case 0
+            Case -1, 0
                 ' These labels are both the new column's name and the method string handed to
                 ' getResult; the "Current (£)" text is compared literally further down, so
-                ' renaming it changes which costing path runs. A calcType outside 0 to 3 leaves
-                ' the name from the previous call.
+                ' renaming it changes which costing path runs. With no method chosen (-1),
+                ' current cost is the default.
                 finColName = "Current (£)"
             Case 1
                 finColName = "Average (£)"
