@@ -295,17 +295,17 @@ Partial Public Class frmStockRecordsBAK
                 RS3.Close()
 
                 ' Each supplier row counts the lower of its retail and commercial cost, and these
-                ' are averaged over all rows. For example, rows (5, 4) and (6, 7) give (4 + 6) / 2
-                ' = 5.00.
+                ' are averaged over all rows, a null cost counting as 0. For example, rows (5, 4)
+                ' and (6, 7) give (4 + 6) / 2 = 5.00.
                 VQry = "SELECT * FROM  s3STOCKRANGECOSTING RIGHT OUTER JOIN s3STOCKSUPPLIERS ON s3STOCKRANGECOSTING.SYSID = s3STOCKSUPPLIERS.sRANGECOSTID WHERE s3STOCKRANGECOSTING.sSTOCKID=" + RecNo.ToString
                 RS3.Open(VQry, myDad.myConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockUnspecified)
                 If RS3.RecordCount > 0 Then
                     RS3.MoveFirst()
                     While RS3.EOF = False
-                        If RS3.Fields("sRETAILCOST").Value < RS3.Fields("sCOMMCOST").Value Then
-                            totCostPrice = totCostPrice + RS3.Fields("sRETAILCOST").Value
+                        If FixNullDbl(RS3.Fields("sRETAILCOST").Value) < FixNullDbl(RS3.Fields("sCOMMCOST").Value) Then
+                            totCostPrice = totCostPrice + FixNullDbl(RS3.Fields("sRETAILCOST").Value)
                         Else
-                            totCostPrice = totCostPrice + RS3.Fields("sCOMMCOST").Value
+                            totCostPrice = totCostPrice + FixNullDbl(RS3.Fields("sCOMMCOST").Value)
                         End If
                         RS3.MoveNext()
                     End While
