@@ -357,9 +357,9 @@ Partial Public Class frmHRCalendar
             Dim dblHolEntitlement As Double = 0
 
 
-            ' Each record counts 1 day, or 0.5 if any half-day flag equals 'True'. The span from
-            ' dSTART to dEND is not used in these totals.
-            Dim strHHSQL As String = "SELECT     SUM( CASE WHEN bHALFDAY='True' THEN 0.5 WHEN bHALFDAYSTART='True' THEN 0.5 WHEN bHALFDAYFINISH='True' THEN 0.5  ELSE 1 END)    as FORMULA " _
+            ' Each record counts its days from dSTART to dEND inclusive, less 0.5 for each half-day
+            ' flag that equals 'True'.
+            Dim strHHSQL As String = "SELECT     SUM( DATEDIFF(day, dSTART, dEND) + 1 - CASE WHEN bHALFDAY='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYSTART='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYFINISH='True' THEN 0.5 ELSE 0 END)    as FORMULA " _
             & " FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ? AND sTYPE='Unauthorised'"
 
 
@@ -372,7 +372,7 @@ Partial Public Class frmHRCalendar
             dblUNDays = FixNullDbl(FCmd.ExecuteScalar)
             lblDaysUnauth.Text = "Total Days Unauthorised: " & dblUNDays.ToString
 
-            strHHSQL = "SELECT     SUM( CASE WHEN bHALFDAY='True' THEN 0.5 WHEN bHALFDAYSTART='True' THEN 0.5 WHEN bHALFDAYFINISH='True' THEN 0.5  ELSE 1 END)    as FORMULA " _
+            strHHSQL = "SELECT     SUM( DATEDIFF(day, dSTART, dEND) + 1 - CASE WHEN bHALFDAY='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYSTART='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYFINISH='True' THEN 0.5 ELSE 0 END)    as FORMULA " _
            & " FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ? AND sTYPE='Illness'"
 
             FCmd.CommandText = strHHSQL
@@ -381,7 +381,7 @@ Partial Public Class frmHRCalendar
             lblDaysIllness.Text = "Total Days Ill: " & dblIllDays.ToString
 
 
-            strHHSQL = "SELECT     SUM( CASE WHEN bHALFDAY='True' THEN 0.5 WHEN bHALFDAYSTART='True' THEN 0.5 WHEN bHALFDAYFINISH='True' THEN 0.5  ELSE 1 END)    as FORMULA " _
+            strHHSQL = "SELECT     SUM( DATEDIFF(day, dSTART, dEND) + 1 - CASE WHEN bHALFDAY='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYSTART='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYFINISH='True' THEN 0.5 ELSE 0 END)    as FORMULA " _
           & " FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ? AND sTYPE='Holiday'"
 
             FCmd.CommandText = strHHSQL
@@ -390,7 +390,7 @@ Partial Public Class frmHRCalendar
             lblDaysHoliday.Text = "Total Days Holiday: " & dblHolDays.ToString
 
 
-            strHHSQL = "SELECT     SUM( CASE WHEN bHALFDAY='True' THEN 0.5 WHEN bHALFDAYSTART='True' THEN 0.5 WHEN bHALFDAYFINISH='True' THEN 0.5  ELSE 1 END)    as FORMULA " _
+            strHHSQL = "SELECT     SUM( DATEDIFF(day, dSTART, dEND) + 1 - CASE WHEN bHALFDAY='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYSTART='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYFINISH='True' THEN 0.5 ELSE 0 END)    as FORMULA " _
           & " FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ? AND sTYPE='Training'"
 
             FCmd.CommandText = strHHSQL
@@ -399,7 +399,7 @@ Partial Public Class frmHRCalendar
             lblDaysTraining.Text = "Total Days Training: " & dblTrainingDays.ToString
 
 
-            strHHSQL = "SELECT     SUM( CASE WHEN bHALFDAY='True' THEN 0.5 WHEN bHALFDAYSTART='True' THEN 0.5 WHEN bHALFDAYFINISH='True' THEN 0.5  ELSE 1 END)    as FORMULA " _
+            strHHSQL = "SELECT     SUM( DATEDIFF(day, dSTART, dEND) + 1 - CASE WHEN bHALFDAY='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYSTART='True' THEN 0.5 ELSE 0 END - CASE WHEN bHALFDAYFINISH='True' THEN 0.5 ELSE 0 END)    as FORMULA " _
           & " FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ? AND sTYPE='Maternity/Paternity'"
 
             FCmd.CommandText = strHHSQL

@@ -908,6 +908,28 @@ Public Class HrJobs
                      Rows("SELECT CONVERT(varchar(10), dSTART, 101), CONVERT(varchar(10), dEND, 101) FROM agHRSTAFFATTENDANCE WHERE sSTAFFID = ?", id))
     End Sub
 
+    ' A holiday of three days saved on a member's Sickness and Holidays page counts three days in
+    ' the staff list's holiday total.
+    <Fact>
+    Public Sub StaffListCountsEachDayOfAHoliday()
+        NewStaff("Hugo", "Threedays")
+        Dim staff As frmHRStaff = Nothing
+        Dim cal = StaffList(staff)
+        Choose(cal, "Hugo Threedays")
+        s.Boxes.Run(Sub() cal.bttnStaffView.PerformClick())
+        Dim d = Session.Find(Of frmHRStaffDetail)(staff.tabStaff.SelectedTabPage)
+        Assert.Empty(s.Saying(Sub() d.tabStaffDetail.SelectedTabPage = d.tabpageSicknessAndHolidays))
+        d.bttnViewAdd.PerformClick()
+        d.comboType.EditValue = "Holiday"
+        d.comboDateStart.EditValue = Today
+        d.comboDateEnd.EditValue = Today.AddDays(2)
+        Assert.Empty(s.Saying(Sub() d.bttnEditSave.PerformClick()))
+        Assert.Empty(s.Saying(Sub() Invoke(staff.tabStaff, "OnDoubleClick", EventArgs.Empty)))
+        cal = StaffList(staff)
+        Assert.Empty(s.Saying(Sub() Choose(cal, "Hugo Threedays")))
+        Assert.Equal("Total Days Holiday: 3", cal.lblDaysHoliday.Text)
+    End Sub
+
     ' HR's Staff, once its calendar has loaded, leaves no window of its own on screen (the staff
     ' roles form the calendar makes in the background stays unseen).
     <Fact>
