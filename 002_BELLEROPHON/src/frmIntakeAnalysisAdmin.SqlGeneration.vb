@@ -291,8 +291,12 @@ Partial Public Class frmIntakeAnalysisAdmin
                                     Case "%"
                                         If tempSQL.Length > 0 Then
                                             newCustomVal = getTotal(thirdVal, divisionName, ID, myFieldType, invoiceID, lastYear)
-                                            tempSQL = tempSQL & " + (" & newCustomVal & ")"
+                                            tempSQL = tempSQL & " * 100 / (" & newCustomVal & ")"
                                             strCustom = "%"
+                                        Else
+                                            newCustomVal = getTotal(thirdVal, divisionName, ID, myFieldType, invoiceID, lastYear)
+                                            secondVal = getTotal(str, divisionName, ID, myFieldType, invoiceID, lastYear)
+                                            tempSQL = "(" & secondVal & ") * 100 / (" & newCustomVal & ")"
                                         End If
                                 End Select
                                 str = thirdVal

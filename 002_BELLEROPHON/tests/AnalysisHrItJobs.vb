@@ -709,6 +709,59 @@ Public Class AnalysisHrItJobs
         Assert.True(division.GridView1.Columns("ASSEMBLY").Visible)
     End Sub
 
+    ' A column of Report Admin whose equation takes one stock type's units as a percentage of
+    ' another's (here of the same) gives 100 in the SQL generated for its division.
+    <Fact>
+    Public Sub IntakeAnalysisTakesAPercentage()
+        AddPeriods("agACCOUNTPERIODS", 980000)
+        EnterDivision("Share", "SH", "Joinery", "JN")
+        If s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "98").EOF Then
+            Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types", "Stock Types"))
+            types.txtCode.Text = "98"
+            types.txtDesc.Text = "Drawers"
+            Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
+        End If
+        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990014, 990014, s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "98").Fields(0).Value)
+        Dim cust = CInt(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Joinery Drawers Ltd", "Joinery")).Fields(0).Value)
+        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990016, cust, Today.ToString("MM/dd/yyyy"))
+        Insert("s3ORDERINFO", "SYSID, sORDERID", 990017, 990016)
+        Insert("s3ORDERTYPE", "SYSID, sORDID", 990018, 990016)
+        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990019, 990016, 990014, 4)
+        Dim a = s.SysScreen(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
+        Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
+        a.cbDivision.SelectedItem = "Share"
+        a.cbGrouping.SelectedItem = "Customer Type"
+        a.lbCustTypes.SetItemChecked(0, True)
+        Assert.Empty(click(a.btnAddGroup))
+        a.txtColType.SelectedItem = "STATISTICAL"
+        a.chLBInvField.SelectedItem = "[Drawers]"
+        Assert.Empty(click(a.SimpleButton1))
+        a.cbOperator.SelectedItem = "PERCENTAGE"
+        Assert.Empty(click(a.SimpleButton2))
+        Assert.Empty(click(a.SimpleButton1))
+        a.txtColName.Text = "Share"
+        Assert.Equal({"[Drawers],%,[Drawers]"}, click(a.btnAdd))
+        Dim share = CStr(s.Sql("SELECT SYSID FROM s3STAFFDIVISIONS WHERE DIVISION = ?", "Share").Fields(0).Value)
+        Try
+            Assert.Equal({"SQL successfully generated for intake reports."}, click(a.SimpleButton4))
+            ' (run as Intake Analysis runs a division's SQL: its customer type and this month put in;
+            ' its screen takes one SQL for all divisions grouped by customer type, the other job's too)
+            Dim first = New Date(Today.Year, Today.Month, 1)
+            Dim sql = CStr(s.Sql("SELECT SQL FROM AGINTAKESQL WHERE DIVISION = ?", share).Fields(0).Value).Replace("'GROUP'", "'JN'")
+            For Each p In {"START DATE", "START DATE LY"}
+                sql = sql.Replace("'" & p & "'", "'" & first.ToString("MM/dd/yyyy") & " 00:00:00'")
+            Next
+            For Each p In {"END DATE", "END DATE LY"}
+                sql = sql.Replace("'" & p & "'", "'" & first.AddMonths(1).AddDays(-1).ToString("MM/dd/yyyy") & " 23:59:59'")
+            Next
+            Assert.Equal(100, CInt(s.Sql(sql).Fields("Share").Value))
+        Finally
+            ' (the column and its SQL taken out again: with its orders gone it would divide by nought)
+            s.Sql("DELETE FROM AGINTAKEANALYSIS2 WHERE COLTITLE = ?", "Share")
+            s.Sql("DELETE FROM AGINTAKESQL WHERE DIVISION = ?", share)
+        End Try
+    End Sub
+
     ' Intake Analysis, once the financial periods are set up as its message asks, opens on the
     ' current period with last year's dates beside it and no message; Generate Totals sums the
     ' divisions set up in Report Admin (none yet: nothing to sum, no error). Printing finds no
