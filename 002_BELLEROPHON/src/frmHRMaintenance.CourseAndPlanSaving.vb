@@ -14,6 +14,7 @@ Partial Public Class frmHRMaintenance
             Dim CourseExists As Boolean
             CourseExists = False
             If CourseExists = False Then
+                Dim myTrans As OleDb.OleDbTransaction = Nothing
                 Try
                     Dim myRow As DataRow
                     Dim lCourseID As Long
@@ -21,6 +22,10 @@ Partial Public Class frmHRMaintenance
                     ' keys every statement below.
                     myRow = gridviewCurrent.GetDataRow(gridviewCurrent.FocusedRowHandle)
                     lCourseID = myRow("CourseID")
+                    ' One transaction holds the course, its group deletes and the inserts, so a
+                    ' failure part way leaves the old rows in place.
+                    myTrans = myDad.myOleConnection.BeginTransaction()
+                    myExec.Transaction = myTrans
                     mySQLString = "UPDATE agHRTRAININGCOURSES SET sCOURSENAME =?,sDESC=?, iDAYS=?, iHOURS =?, iMINS=?" _
                     & " WHERE SYSHRTRAININGCOURSES= " & lCourseID.ToString
                     myExec.CommandText = mySQLString
@@ -51,7 +56,7 @@ Partial Public Class frmHRMaintenance
                         ' 0 means the course has no department group yet, so a new id is made and
                         ' linked to the course before any child row uses it.
                         If lDeptID = 0 Then
-                            lDeptID = GetNewSeed(myDad)
+                            lDeptID = GetNewSeed(myDad, myTrans)
                             mySQLString = "UPDATE agHRTRAININGCOURSES SET iDEPARTMENTS = " & lDeptID.ToString _
                             & " WHERE SYSHRTRAININGCOURSES= " & lCourseID.ToString
                             myExec.CommandText = mySQLString
@@ -65,7 +70,7 @@ Partial Public Class frmHRMaintenance
                             myRow1 = gridviewDepartments.GetDataRow(iAloop)
                             ' Each child row takes its own seed as its key; only iTRAININGDEPTID
                             ' ties it to the course.
-                            lTrainingDeptID = GetNewSeed(myDad)
+                            lTrainingDeptID = GetNewSeed(myDad, myTrans)
                             mySQLString = "INSERT INTO agHRTRAININGDEPTS (SYSHRTRAININGDEPTS, iTRAININGDEPTID, iSTAFFDEPTID) VALUES (" _
                             & lTrainingDeptID.ToString & "," & lDeptID.ToString & "," & myRow1("DeptID").ToString & ")"
                             myExec.CommandText = mySQLString
@@ -84,7 +89,7 @@ Partial Public Class frmHRMaintenance
 
                     If gridviewCourses.RowCount > 0 Then
                         If lPrereqID = 0 Then
-                            lPrereqID = GetNewSeed(myDad)
+                            lPrereqID = GetNewSeed(myDad, myTrans)
                             mySQLString = "UPDATE agHRTRAININGCOURSES SET iPREREQ=" & lPrereqID.ToString _
  & " WHERE SYSHRTRAININGCOURSES= " & lCourseID.ToString
                             myExec.CommandText = mySQLString
@@ -95,7 +100,7 @@ Partial Public Class frmHRMaintenance
                             Dim myRow3 As DataRow
                             Dim lTrainingPrereqID As Long
                             myRow3 = gridviewCourses.GetDataRow(iAloop)
-                            lTrainingPrereqID = GetNewSeed(myDad)
+                            lTrainingPrereqID = GetNewSeed(myDad, myTrans)
                             mySQLString = "INSERT INTO agHRTRAININGPREREQS (SYSHRTRAININGPREREQS, iPREREQID, iCOURSEID) VALUES (" _
                             & lTrainingPrereqID.ToString & "," & lPrereqID.ToString & "," & myRow3("CourseID").ToString & ")"
                             myExec.CommandText = mySQLString
@@ -114,7 +119,7 @@ Partial Public Class frmHRMaintenance
 
                     If gridviewLevels.RowCount > 0 Then
                         If lLevelID = 0 Then
-                            lLevelID = GetNewSeed(myDad)
+                            lLevelID = GetNewSeed(myDad, myTrans)
                             mySQLString = "UPDATE agHRTRAININGCOURSES SET iLEVELS=" & lLevelID.ToString _
                             & " WHERE SYSHRTRAININGCOURSES= " & lCourseID.ToString
                             myExec.CommandText = mySQLString
@@ -124,7 +129,7 @@ Partial Public Class frmHRMaintenance
                         For iAloop = 0 To gridviewLevels.RowCount - 1
                             Dim myRow2 As DataRow
                             Dim lTrainingLevelID As Long
-                            lTrainingLevelID = GetNewSeed(myDad)
+                            lTrainingLevelID = GetNewSeed(myDad, myTrans)
                             myRow2 = gridviewLevels.GetDataRow(iAloop)
                             ' The level text is passed as a parameter since it is free text, while
                             ' the ids are numbers from GetNewSeed and the table and are
@@ -139,10 +144,13 @@ Partial Public Class frmHRMaintenance
                             myExec.Parameters.Clear()
                         Next
                     End If
+                    myTrans.Commit()
 
                 Catch ex As Exception
+                    If myTrans IsNot Nothing Then myTrans.Rollback()
                     cMsgBoxOK("OK", "There Was An Error Updating The Course", "Error", False, False)
                 End Try
+                myExec.Transaction = Nothing
             Else
                 cMsgBoxOK("OK", "Course Already Exists With This Name", "Error", False, False)
             End If
