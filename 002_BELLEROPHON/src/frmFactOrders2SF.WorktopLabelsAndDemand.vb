@@ -214,9 +214,10 @@ Partial Public Class frmFactOrders2SF
 
         Try
 
-            ' ADO's MoveFirst raises on an empty recordset, so a line with no matching BOM
-            ' children shows the error text. The second pass still runs in its own Try.
-            oRs.MoveFirst()
+            ' ADO's MoveFirst raises on an empty recordset, so it is called only when there is
+            ' a row: a line with no matching BOM children skips the pass. The second pass runs in
+            ' its own Try.
+            If Not oRs.EOF Then oRs.MoveFirst()
             While Not oRs.EOF
 
                 oCmd = New OleDbCommand
@@ -249,7 +250,7 @@ Partial Public Class frmFactOrders2SF
 
         Try
 
-            oRs1.MoveFirst()
+            If Not oRs1.EOF Then oRs1.MoveFirst()
             While Not oRs1.EOF
 
                 oCmd = New OleDbCommand
