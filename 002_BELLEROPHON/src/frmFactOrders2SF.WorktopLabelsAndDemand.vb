@@ -277,6 +277,7 @@ Partial Public Class frmFactOrders2SF
 
         ' sender.name is late-bound; the menu item's name is the permission key.
         If CanUserAccess(myDad, Me.Name, sender.name, myDad.UserId.ToString, False) = False Then Exit Sub
+        If lviewItems.SelectedItems.Count = 0 Then Exit Sub
 
         Dim i As Long
         i = cMsgBox("Yes", "No", "Are you sure?", "Remove Item and Demand", True, False)

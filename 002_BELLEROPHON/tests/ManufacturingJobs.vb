@@ -668,6 +668,22 @@ Public Class ManufacturingJobs
         End Try
     End Sub
 
+    ' With an order's lines shown and none picked, its Remove Item and Demand does nothing: it asks
+    ' nothing and the order keeps its lines.
+    <Fact>
+    Public Sub FactoryOrdersShopFloorRemovesNothingWhenNoLineIsPicked()
+        Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+        f.dtpTo.Value = Today.AddDays(30)
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO" & orders("LEG-1")).Selected = True
+        s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
+        Assert.NotEmpty(f.lviewItems.Items)
+        Assert.Empty(f.lviewItems.SelectedItems)
+        Dim lines = Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ?", orders("LEG-1"))
+        Assert.Empty(s.Saying(Sub() f.RemoveItemAndDemandToolStripMenuItem.PerformClick()))
+        Assert.Equal(lines, Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ?", orders("LEG-1")))
+    End Sub
+
     ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
     ' printer on this machine, tries the default one and says it could not print.
     <Theory>
