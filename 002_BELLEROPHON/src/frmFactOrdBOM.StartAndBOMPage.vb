@@ -267,7 +267,8 @@ Partial Public Class frmFactOrdBOM
                     .Type = ADODB.StreamTypeEnum.adTypeBinary
                     .Open()
                     ' The blob is written to a fixed temp file, overwritten on every call, then
-                    ' read back as a file stream for Image.FromStream.
+                    ' read back as a file stream for Image.FromStream. Its image is copied, as it
+                    ' needs its stream for as long as it is used and the file is closed.
                     .Write(myPic.Fields("sIMAGE"))
                     .SaveToFile(s3GBCode.cnstFILEPATH & "s3TmpImg.tmp", ADODB.SaveOptionsEnum.adSaveCreateOverWrite)
                     .Close()
@@ -278,7 +279,7 @@ Partial Public Class frmFactOrdBOM
 
                 myFile = New System.IO.FileStream(s3GBCode.cnstFILEPATH & "s3TmpImg.tmp", IO.FileMode.Open, IO.FileAccess.Read)
 
-                myImg = Image.FromStream(myFile)
+                myImg = New Bitmap(Image.FromStream(myFile))
 
                 pbDrawing.Image = myImg
 
