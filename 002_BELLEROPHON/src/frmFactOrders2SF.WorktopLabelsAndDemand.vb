@@ -324,6 +324,7 @@ Partial Public Class frmFactOrders2SF
     End Sub
 
     Private Sub SplitQuantityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitQuantityToolStripMenuItem.Click
+        If lviewItems.SelectedItems.Count = 0 Then Exit Sub
         gbSplit.Visible = True
         ' tbAct.Tag keeps the detail SYSID for the split. tbNew1 starts at the full quantity and
         ' tbNew2 at 0.

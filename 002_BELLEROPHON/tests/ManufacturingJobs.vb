@@ -668,10 +668,10 @@ Public Class ManufacturingJobs
         End Try
     End Sub
 
-    ' With an order's lines shown and none picked, its Remove Item and Demand does nothing: it asks
-    ' nothing and the order keeps its lines.
+    ' With an order's lines shown and none picked, its Remove Item and Demand and its Split Quantity
+    ' do nothing: they ask nothing, no split box opens and the order keeps its lines.
     <Fact>
-    Public Sub FactoryOrdersShopFloorRemovesNothingWhenNoLineIsPicked()
+    Public Sub FactoryOrdersShopFloorChangesNoLineWhenNoneIsPicked()
         Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
         f.dtpTo.Value = Today.AddDays(30)
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
@@ -681,6 +681,8 @@ Public Class ManufacturingJobs
         Assert.Empty(f.lviewItems.SelectedItems)
         Dim lines = Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ?", orders("LEG-1"))
         Assert.Empty(s.Saying(Sub() f.RemoveItemAndDemandToolStripMenuItem.PerformClick()))
+        Assert.Empty(s.Saying(Sub() f.SplitQuantityToolStripMenuItem.PerformClick()))
+        Assert.False(f.gbSplit.Visible)
         Assert.Equal(lines, Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ?", orders("LEG-1")))
     End Sub
 
