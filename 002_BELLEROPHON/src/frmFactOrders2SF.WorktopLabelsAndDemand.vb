@@ -380,8 +380,8 @@ Partial Public Class frmFactOrders2SF
             Ordrs.MoveFirst()
 
             ' The new line copies every column of the original except three: SYSID, which comes
-            ' from GetNewSeed, and quantity and notes, which are bound below. Progress and
-            ' exploded state carry over.
+            ' from GetNewSeed, and quantity and notes, which are bound below with the user date.
+            ' Progress and exploded state carry over, and lengths and prices keep their decimals.
             oRs.CommandText = "INSERT INTO s3ORDERDETAIL " & _
             "( SYSID, sITEM, sRANGE, sCARCASS, sHANDLE, sDRAWER, sHANDING, sDECOREND, sDECORHAND, sQTY, sLENGTH, sCOST, sLIST, sUSERMOD, sUSERDATE, sORDERID, sTotalDisc, sLINENOTES, sDETPROG, sDRAWERSMADE, sPONO, sEXPLODED, sWIDTH, sRETURNED, sROUTES) VALUES (" & _
             GetNewSeed(myDad).ToString & _
@@ -394,25 +394,26 @@ Partial Public Class frmFactOrders2SF
             "," & FixNullInt(Ordrs.Fields("sDECOREND").Value).ToString & _
             "," & FixNullInt(Ordrs.Fields("sDECORHAND").Value).ToString & _
             ",?" & _
-            "," & FixNullInt(Ordrs.Fields("sLENGTH").Value).ToString & _
-            "," & FixNullInt(Ordrs.Fields("sCOST").Value).ToString & _
-            "," & FixNullInt(Ordrs.Fields("sLIST").Value).ToString & _
+            "," & Str(FixNullDbl(Ordrs.Fields("sLENGTH").Value)) & _
+            "," & Str(FixNullDbl(Ordrs.Fields("sCOST").Value)) & _
+            "," & Str(FixNullDbl(Ordrs.Fields("sLIST").Value)) & _
             "," & FixNullInt(Ordrs.Fields("sUSERMOD").Value).ToString & _
-            "," & FixNullInt(Ordrs.Fields("sUSERDATE").Value).ToString & _
+            ",?" & _
             "," & FixNullInt(Ordrs.Fields("sORDERID").Value).ToString & _
-            "," & FixNullInt(Ordrs.Fields("sTotalDisc").Value).ToString & _
+            "," & Str(FixNullDbl(Ordrs.Fields("sTotalDisc").Value)) & _
             ",?" & _
             "," & FixNullInt(Ordrs.Fields("sDETPROG").Value).ToString & _
             "," & FixNullInt(Ordrs.Fields("sDRAWERSMADE").Value).ToString & _
             "," & FixNullInt(Ordrs.Fields("sPONO").Value).ToString & _
             "," & FixNullInt(Ordrs.Fields("sEXPLODED").Value).ToString & _
-            "," & FixNullInt(Ordrs.Fields("sWIDTH").Value).ToString & _
+            "," & Str(FixNullDbl(Ordrs.Fields("sWIDTH").Value)) & _
             "," & FixNullInt(Ordrs.Fields("sRETURNED").Value).ToString & _
             "," & FixNullInt(Ordrs.Fields("sROUTES").Value).ToString & _
             ")"
-            ' Bound by position: sQTY first, then sLINENOTES, matching the order of the two ? in
-            ' the VALUES list.
+            ' Bound by position: sQTY first, then sUSERDATE, then sLINENOTES, matching the order of
+            ' the three ? in the VALUES list.
             oRs.Parameters.AddWithValue("@sQTY", tbNew2.Text)
+            oRs.Parameters.AddWithValue("@sUSERDATE", Ordrs.Fields("sUSERDATE").Value)
             oRs.Parameters.AddWithValue("@sLINENOTES", Ordrs.Fields("sLINENOTES").Value.ToString)
 
             ' With a zero second part no new line is written. The UPDATE above has already run

@@ -686,6 +686,35 @@ Public Class ManufacturingJobs
         Assert.Equal(lines, Rows("SELECT SYSID FROM s3ORDERDETAIL WHERE sORDERID = ?", orders("LEG-1")))
     End Sub
 
+    ' Its Split Quantity cuts a line in two: a line of three base units at 12.75 (list 15.5) split
+    ' with one kept leaves one on the line and puts two on a new line at the same prices.
+    <Fact>
+    Public Sub FactoryOrdersShopFloorSplitsALineAtItsPrices()
+        ' (a live order in White due tomorrow, by SQL as in the test above, its line priced)
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT, EXPLODED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            900843, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 4, "LEG-10", "False", "True")
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900843, 900843, white, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900843, 900843, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sCOST, sLIST) VALUES (?, ?, ?, ?, ?, ?, ?)", 900844, 900843, Id("BU600"), 3, white, 12.75, 15.5)
+        Try
+            Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+            f.dtpTo.Value = Today.AddDays(30)
+            s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+            f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO900843").Selected = True
+            s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
+            f.lviewItems.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(14).Text = "900844").Selected = True
+            s.Boxes.Run(Sub() f.SplitQuantityToolStripMenuItem.PerformClick())
+            f.tbNew1.Text = "1"
+            Assert.Equal({"Are you sure?"}, s.Saying(Sub() f.btSplit.PerformClick()))
+            Assert.Equal({"1|12.75|15.5", "2|12.75|15.5"}, Rows("SELECT sQTY, sCOST, sLIST FROM s3ORDERDETAIL WHERE sORDERID = ? ORDER BY sQTY", 900843))
+        Finally
+            s.Sql("DELETE FROM s3ORDERDETAIL WHERE sORDERID = ?", 900843)
+            s.Sql("DELETE FROM s3ORDERTYPE WHERE sORDID = ?", 900843)
+            s.Sql("DELETE FROM s3ORDERINFO WHERE sORDERID = ?", 900843)
+            s.Sql("DELETE FROM s3ORDERS WHERE SYSID = ?", 900843)
+        End Try
+    End Sub
+
     ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
     ' printer on this machine, tries the default one and says it could not print.
     <Theory>
