@@ -361,10 +361,10 @@ Partial Public Class frmStockRecordsNew
             ' means only the first matching stock record is used.
             BOMID = CStr(GetDATA("sSTOCKID", "SELECT TOP 1 * FROM s3STOCKDESCRIPTION WHERE sOURCODE='" & Replace(txtStockCode.Text, "'", "''") & "'"))
 
-            ' This returns one row per BOM line whose child is the searched item. The code and
-            ' description shown come from that child record.
-            BOMFields = "SELECT s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sDESCRIPTION FROM s3BILLOFMATERIALS INNER JOIN s3STOCKDESCRIPTION ON s3BILLOFMATERIALS.bCHILD = " & _
-                "s3STOCKDESCRIPTION.sSTOCKID where bCHILD=" & BOMID
+            ' This returns one row per BOM line whose child is the searched item, less the item's
+            ' own line of itself. The code and description shown come from that line's parent.
+            BOMFields = "SELECT s3STOCKDESCRIPTION.sOURCODE, s3STOCKDESCRIPTION.sDESCRIPTION FROM s3BILLOFMATERIALS INNER JOIN s3STOCKDESCRIPTION ON s3BILLOFMATERIALS.bSTOCKID = " & _
+                "s3STOCKDESCRIPTION.sSTOCKID where bCHILD=" & BOMID & " AND bSTOCKID <> bCHILD"
 
             Dim bomData As New DataTable
             Dim BOMAdapter As New OleDbDataAdapter(BOMFields, myDad.myOleConnection)

@@ -742,4 +742,36 @@ Public Class BetaStockStructureJob
         Assert.Equal(1, v.RowCount)
         Assert.Equal({"GROOVE", "View Link"}, {Convert.ToString(v.GetRowCellValue(0, "Program Name")), Convert.ToString(v.GetRowCellValue(0, "Link To Programs"))})
     End Sub
+
+    ' Stock Records' newer item screen, BOM search on a part that two units use (each keyed on Stock
+    ' Records' BOM tab): the results list the two units.
+    <Fact>
+    Public Sub StockRecordsNewBomSearchListsTheItemsUsingAPart()
+        Dim sr = Session.Find(Of frmStockRecords)(s.OpenFresh("Stock & M.R.P", "Stock Records"))
+        Assert.Empty(s.Clicking(sr.btEdit))
+        For Each code In {"BSUNIT1", "BSUNIT2", "BSLEG"}
+            sr.tbNewItem.Text = code
+            Assert.Equal({"Are you sure you want to Add New Code '" & code & "'?", "The New Code '" & code & "' was added."}, s.Clicking(sr.btAddNewItem))
+        Next
+        sr.chkUnpublish.Checked = True
+        For Each unit In {"BSUNIT1", "BSUNIT2"}
+            sr.tbCode.Text = unit
+            Assert.Empty(s.Clicking(sr.bCodeSearch))
+            Session.Reveal(sr.tbAddCode)
+            sr.tbAddCode.Text = "BSLEG"
+            sr.tbQTY.Text = "4"
+            s.Boxes.Run(Sub() Session.Invoke(sr.cbHand, "OnDropDown", EventArgs.Empty))
+            sr.cbHand.SelectedItem = "Unhanded"
+            Assert.Empty(s.Clicking(sr.btAddSubFromCode))
+        Next
+        Dim f As frmStockRecordsNew = Nothing
+        s.Boxes.Run(Sub()
+                        f = New frmStockRecordsNew With {.myDad = s.Main, .TopLevel = False, .Visible = True, .bLoading = True}
+                        f.initForms()
+                        f.getRecord(CInt(s.Scalar("SELECT sSTOCKID FROM s3STOCKDESCRIPTION WHERE sOURCODE = ?", "BSLEG")))
+                        f.bLoading = False
+                    End Sub)
+        Assert.Empty(s.Saying(Sub() f.brBOMBtn1.PerformClick()))
+        Assert.Equal({"BSUNIT1", "BSUNIT2"}, DirectCast(f.grdCBOMResults.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("sOURCODE"))).OrderBy(Function(c) c))
+    End Sub
 End Class
