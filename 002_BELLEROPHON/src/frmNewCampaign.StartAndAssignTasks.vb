@@ -172,9 +172,10 @@ Partial Public Class frmNewCampaign
                             End If
                         Catch ex As Exception
                             If rsParams.State <> ADODB.ObjectStateEnum.adStateClosed Then rsParams.Close()
+                            s3GBCode.cMsgBoxOK("OK", "There has been an error assigning the customer task, this task will not be assigned. If the task is emailing a document please check the document in the reports module.", "Error", True, True)
                         End Try
-                        ' MoveNext sits outside the Try, so a failure for one customer skips only
-                        ' that customer and the loop still advances.
+                        ' MoveNext sits outside the Try, so a failure for one customer is reported,
+                        ' skips only that customer, and the loop still advances.
                         custr.MoveNext()
                     Loop
                 End If
