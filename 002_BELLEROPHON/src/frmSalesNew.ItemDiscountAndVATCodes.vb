@@ -459,6 +459,8 @@ Partial Public Class frmSalesNew
         Return myIndex
     End Function
     Private Function NumericValue(ByVal cValue As String) As String
+        ' An empty or non-numeric box counts by Val (0 when empty), so no update stops part-way.
+        If Not IsNumeric(cValue) Then Return Val(cValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
         Return CDbl(cValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 #End Region
