@@ -105,9 +105,9 @@ Partial Public Class frmPOCollation
                                     Dim lHeight As Long = FixNullInt(GetID("sX", "s3STOCKSTRUCTURE", "sSTOCKID=" & lst.Items(iCount).ToString))
                                     Dim lWidth As Long = FixNullInt(GetID("sZ", "s3STOCKSTRUCTURE", "sSTOCKID=" & lst.Items(iCount).ToString))
                                     Dim lLength As Double = GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad)
-                                    ' Same formula as the "L" case, so an area worktop is sized by
-                                    ' length and sX only.
-                                    myQty = lLength / (lHeight / 1000)
+                                    ' An area worktop is ordered by its area: sLENGTH times the
+                                    ' width sZ in thousandths, e.g. 2.4 x 0.6 = 1.44.
+                                    myQty = lLength * (lWidth / 1000)
                                 End If
                             Else
                                 rs1.Close()

@@ -154,9 +154,9 @@ Partial Public Class frmPOCollation
 									iWID = FixNullInt(GetID("sX", "s3STOCKSTRUCTURE", "sSTOCKID=" & myChildren.Items(I).ToString))
 									iLENP = FixNullInt(GetID("sZ", "s3STOCKSTRUCTURE", "sSTOCKID=" & myChildren.Items(I).ToString))
 									dWID = GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad)
-									' A worktop sold by area uses sX as the piece width. An order
-									' sLENGTH of 2.4 with sX of 800 gives 2.4 / 0.8 = 3.
-									myQty = dWID / (iWID / 1000)
+									' A worktop sold by area is ordered by its area: an order
+									' sLENGTH of 2.4 with sZ of 600 gives 2.4 x 0.6 = 1.44.
+									myQty = dWID * (iLENP / 1000)
 								End If
 							End If
 						End If

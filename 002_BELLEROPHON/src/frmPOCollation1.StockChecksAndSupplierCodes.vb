@@ -359,7 +359,8 @@ Partial Public Class frmPOCollation1
                                     myStructureID = FixNullInt(GetID("sX", "s3STOCKSTRUCTURE", "sSTOCKID=" & mylistOfRecords.Items.Item(z).ToString))
                                     myColTypeHGT = FixNullInt(GetID("sZ", "s3STOCKSTRUCTURE", "sSTOCKID=" & mylistOfRecords.Items.Item(z).ToString))
                                     myPartDepth = CDbl(GetText("sLENGTH", "s3ORDERDETAIL", "SYSID=" & myOrdSYSID.ToString, myDad))
-                                    myQty = myPartDepth / (myStructureID / 1000)
+                                    ' Ordered by area: sLENGTH times the width sZ in thousandths.
+                                    myQty = myPartDepth * (myColTypeHGT / 1000)
                                 End If
                             Else
                                 myStockSuppDefRecs.Close()

@@ -1155,6 +1155,49 @@ Public Class FinanceJobs
         Assert.Equal({"1 WALL500", "2 BASE600", "6 HINGE1"}, f.lviewItems.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text).OrderBy(Function(t) t))
     End Sub
 
+    ' Old PO Collation for History: a worktop sold by area (500 wide, its slab in the order's colour
+    ' bought from the supplier, as Stock Records saves them) ordered 3 long is bought by its area, 1.5
+    ' rounded up to 2.
+    <Fact>
+    Public Sub OldPOCollationBuysAWorktopSoldByAreaByItsArea()
+        Dim day = SharedRoute()
+        EnterPurchasing()
+        EnterSelling()
+        s.Sql("INSERT INTO s3STOCKTYPES (SYSID, sTYPECODE, sTYPEDESC) VALUES (?, ?, ?)", 939710, "14", "WORKTOPS")
+        For Each w In {({"939711", "WTSLATE", "A"}), ({"939712", "SLATE", "E"})}
+            s.Sql("INSERT INTO s3STOCKDESCRIPTION (SYSID, sSTOCKID, sOURCODE, sDESCRIPTION, sSHORTDESC, sSTOCKTYPE, sSOLDBY, sMADEIN) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", CInt(w(0)), CInt(w(0)), w(1), "Slate", "Slate", 939710, w(2), "False")
+            Sellable(CInt(w(0)), 50)
+        Next
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY) VALUES (?, ?, ?, ?)", 939713, 939711, 939711, 1)
+        s.Sql("UPDATE s3STOCKSTRUCTURE SET sZ = ?, sMATERIALTYPE = ? WHERE sSTOCKID = ?", 500, 939714, 939711)
+        s.Sql("INSERT INTO s3STOCKCOLMATMATCHES (SYSID, cCOLOURID, cMATTYPE, cPRODSYS) VALUES (?, ?, ?, ?)", 939715, 930005, 939714, 939712)
+        s.Sql("INSERT INTO s3STOCKSUPPLIERS (SYSID, sSUPPLIERID, sRANGECOSTID, sSUPPCODE, sSUPPDESC, sRETAILCOST, sCOMMCOST, sLEADTIME, sPACKSIZE, sREQQTY) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            939716, supplier, 939712 + 300, "TC-S1", "Slate per m2", 30, 25, 5, 1, 1)
+        s.Sql("INSERT INTO s3STOCKSUPPS (SYSID, sSUPPID, sRANGEID, sSTOCKID, sDEFAULT) VALUES (?, ?, ?, ?, ?)", 939717, supplier, 930004, 939712, "True")
+        s.Sql("INSERT INTO s3STOCKRANGELEVELS (SYSID, sSTOCKID, sRANGEID, sCURRENT, sMAX, sMIN) VALUES (?, ?, ?, ?, ?, ?)", 939718, 939712, 930004, 0, 0, 0)
+        NewCustomer("Slate Homes")
+        Dim o = KeyOrder("Slate Homes", "Kitchen 15")
+        o.txtItem.Text = "WTSLATE"
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.txtItem, {EventArgs.Empty}))
+        o.txtWtopLen.Text = "3" : o.txtWtopDepth.Text = "0.5"
+        s.KeyLine(o, "WTSLATE", "1")
+        s.Boxes.Run(Sub() o.tcNewOrder.SelectedTab = o.tpPricing)
+        Assert.Empty(s.Picking(Sub() o.btnLUOrderStatus.PerformClick(), "Live Order", day.ToString("dddd dd MMMM yyyy")))
+        Assert.Empty(s.Picking(Sub() o.btnLUOrderProgress.PerformClick(), "Awaiting Delivery"))
+        Dim menu = Session.Find(Of myPurchasingMenu)(s.OpenBehindGate("Finance", "Purchasing"))
+        s.Boxes.Run(Sub() menu.bbiOldPOColl.PerformClick())
+        Dim f = Session.Find(Of frmPOCollation)(menu.xtcPurchasing.SelectedTabPage)
+        f.dtpTo.Value = day
+        f.dtpFrom.Value = day
+        s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+        f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = o.lblORDERNO.Text).Selected = True
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
+        Dim bought = f.lviewSuppItems.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text = "TC-S1").Select(Function(i) i.Text).ToList()
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu.xtcPurchasing, {EventArgs.Empty})   ' (its tab closed, for the case above to open it afresh)
+        Assert.Equal({"2"}, bought)
+    End Sub
+
     ' Route Schedules: the route picked (added in Manage Routes) is scheduled weekly on a day for four weeks (confirmed); with
     ' no day ticked the program says so.
     <Fact>
