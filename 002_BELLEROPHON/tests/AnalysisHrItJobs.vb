@@ -179,6 +179,21 @@ Public MustInherit Class AnalysisHrItSteps
         Assert.Empty(s.Saying(Sub() Click(d.btnAddNewCust)))
     End Sub
 
+    ' A stock type as Stock Types adds it, and an item of it ordered today by a new customer of the
+    ' customer type (the item and the order as the stock and order screens write them, from firstId on).
+    Protected Sub EnterTypeOrder(ByVal code As String, ByVal desc As String, ByVal customer As String, ByVal custType As String, ByVal firstId As Integer, ByVal qty As Integer)
+        Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types", "Stock Types"))
+        types.txtCode.Text = code
+        types.txtDesc.Text = desc
+        Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
+        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", firstId, firstId, s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", code).Fields(0).Value)
+        Dim cust = CInt(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer(customer, custType)).Fields(0).Value)
+        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", firstId + 2, cust, Today.ToString("MM/dd/yyyy"))
+        Insert("s3ORDERINFO", "SYSID, sORDERID", firstId + 3, firstId + 2)
+        Insert("s3ORDERTYPE", "SYSID, sORDID", firstId + 4, firstId + 2)
+        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", firstId + 5, firstId + 2, firstId, qty)
+    End Sub
+
     ' The communication and request types a call is logged with, as Log Maintenance adds them
     ' (once a session).
     Protected Sub EnterLogTypes()
@@ -658,18 +673,7 @@ Public Class AnalysisHrItJobs
     Public Sub IntakeAnalysisTotalsTheUnitsOrdered()
         AddPeriods("agACCOUNTPERIODS", 980000)
         EnterDivision("Intake", "IN", "Trade", "TR")
-        ' (the stock type as Stock Types adds it; the item and the order as the stock and order screens write them)
-        Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types", "Stock Types"))
-        types.txtCode.Text = "99"
-        types.txtDesc.Text = "Doors"
-        Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
-        Dim doors = s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "99").Fields(0).Value
-        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990004, 990004, doors)
-        Dim cust = CInt(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Trade Doors Ltd", "Trade")).Fields(0).Value)
-        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990006, cust, Today.ToString("MM/dd/yyyy"))
-        Insert("s3ORDERINFO", "SYSID, sORDERID", 990007, 990006)
-        Insert("s3ORDERTYPE", "SYSID, sORDID", 990008, 990006)
-        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990009, 990006, 990004, 5)
+        EnterTypeOrder("99", "Doors", "Trade Doors Ltd", "Trade", 990004, 5)
         ' Report Admin, from System Options
         Dim a = s.SysScreen(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
         Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
@@ -715,18 +719,7 @@ Public Class AnalysisHrItJobs
     Public Sub IntakeAnalysisTakesAPercentage()
         AddPeriods("agACCOUNTPERIODS", 980000)
         EnterDivision("Share", "SH", "Joinery", "JN")
-        If s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "98").EOF Then
-            Dim types = Session.Find(Of frmStockTypes)(OpenFresh("Stock & M.R.P", "Stock Types", "Stock Types"))
-            types.txtCode.Text = "98"
-            types.txtDesc.Text = "Drawers"
-            Assert.Empty(s.Saying(Sub() types.btnAddNew.PerformClick()))
-        End If
-        Insert("s3STOCKDESCRIPTION", "SYSID, sSTOCKID, sSTOCKTYPE", 990014, 990014, s.Sql("SELECT SYSID FROM s3STOCKTYPES WHERE sTYPECODE = ?", "98").Fields(0).Value)
-        Dim cust = CInt(s.Sql("SELECT SYSID FROM s3CUSTOMER WHERE CUSTOMERNO = ?", EnterCustomer("Joinery Drawers Ltd", "Joinery")).Fields(0).Value)
-        Insert("s3ORDERS", "SYSID, CUSTID, ORDDATE", 990016, cust, Today.ToString("MM/dd/yyyy"))
-        Insert("s3ORDERINFO", "SYSID, sORDERID", 990017, 990016)
-        Insert("s3ORDERTYPE", "SYSID, sORDID", 990018, 990016)
-        Insert("s3ORDERDETAIL", "SYSID, sORDERID, sITEM, sQTY", 990019, 990016, 990014, 4)
+        EnterTypeOrder("98", "Drawers", "Joinery Drawers Ltd", "Joinery", 990014, 4)
         Dim a = s.SysScreen(Of frmIntakeAnalysisAdmin)(Function(m) m.bbiReportAdmin)
         Dim click = Function(b As Control) s.Saying(Sub() Invoke(b, "OnClick", EventArgs.Empty))
         a.cbDivision.SelectedItem = "Share"
