@@ -1178,7 +1178,7 @@ Public Class FinanceJobs
         NewCustomer("Slate Homes")
         Dim o = KeyOrder("Slate Homes", "Kitchen 15")
         o.txtItem.Text = "WTSLATE"
-        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.txtItem, {EventArgs.Empty}))
+        s.Boxes.Run(Sub() Session.Invoke(o.txtItem, "OnLostFocus", EventArgs.Empty))
         o.txtWtopLen.Text = "3" : o.txtWtopDepth.Text = "0.5"
         s.KeyLine(o, "WTSLATE", "1")
         s.Boxes.Run(Sub() o.tcNewOrder.SelectedTab = o.tpPricing)
@@ -1191,10 +1191,10 @@ Public Class FinanceJobs
         f.dtpFrom.Value = day
         s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
         f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = o.lblORDERNO.Text).Selected = True
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
-        s.Boxes.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lviewFactOrders, {EventArgs.Empty}))
+        Session.Invoke(f.lviewFactOrders, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnClick", EventArgs.Empty))
         Dim bought = f.lviewSuppItems.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text = "TC-S1").Select(Function(i) i.Text).ToList()
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu.xtcPurchasing, {EventArgs.Empty})   ' (its tab closed, for the case above to open it afresh)
+        Session.Invoke(menu.xtcPurchasing, "OnDoubleClick", EventArgs.Empty)   ' (its tab closed, for the case above to open it afresh)
         Assert.Equal({"2"}, bought)
     End Sub
 
