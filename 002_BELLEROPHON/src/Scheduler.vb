@@ -164,8 +164,8 @@ Public Class Scheduler
                 Dim btDate As New [Label]
                 numButtons = numButtons + 1
                 btDate.Text = Format(dStartDate.AddDays(numButtons), "d MMMM")
-                ' The click handler copies this Tag into SelectedDate. UpdateSched changes the
-                ' Text only.
+                ' The click handler copies this Tag into SelectedDate. UpdateSched moves the Tag
+                ' with the Text.
                 btDate.Tag = dStartDate.AddDays(numButtons) 'Data relativa al giorno di riferimento
                 btDate.TextAlign = ContentAlignment.MiddleCenter
                 btDate.Width = (pMain.Width / 7) - 0 ' 5, x margini
@@ -271,6 +271,7 @@ Public Class Scheduler
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "d" Then
                 dateOffset = dateOffset + 1
                 pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(dateOffset), "d MMMM")
+                pMain.Controls.Item(ctl).Tag = dStartDate.AddDays(dateOffset)
             End If
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "p" Then
                 iBox = iBox + 1

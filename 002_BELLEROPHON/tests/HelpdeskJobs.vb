@@ -875,6 +875,17 @@ Public Class HelpdeskJobs
         Assert.Equal(selected, f.CustServSched.SelectedDate)
     End Sub
 
+    ' Log Scheduler moved on a week (the right-hand 1 Week button): a click on the first day's box
+    ' selects the first day now shown.
+    <Fact>
+    Public Sub LogSchedulerSelectsTheDayShownAfterAWeekOn()
+        Dim f = Session.Find(Of frmCustServSched)(s.OpenBehindGate("Customer Services", "Log Scheduler"))
+        Assert.Empty(s.Saying(Sub() f.btnFWeek.PerformClick()))
+        Dim box = f.CustServSched.Controls.Find("b1", True).Single()
+        Assert.Empty(s.Saying(Sub() Session.Invoke(box, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))))
+        Assert.Equal(f.CustServSched.dStartDate, f.CustServSched.SelectedDate)
+    End Sub
+
     ' Help Desk's Management page counts each user's jobs for the period: here two more of Bob's,
     ' logged on Help Desk, one still open and past its date, one completed today on time (Update,
     ' COMPLETED, Save Changes).
