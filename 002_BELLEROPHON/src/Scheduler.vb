@@ -254,8 +254,6 @@ Public Class Scheduler
 
     Public Sub UpdateSched()
 
-        InitBoxCols()
-
         ' iBox starts at 0 so the first panel reads index 1. The day counters start at -1 so the
         ' first offset is 0.
         Dim iBox As Integer = 0 ' control index
@@ -275,6 +273,9 @@ Public Class Scheduler
             End If
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "p" Then
                 iBox = iBox + 1
+                ' The back colours follow the day names, which the "y" headers before the panels
+                ' hold by now.
+                If iBox = 1 Then InitBoxCols()
                 ' Each panel's only child is its RichTextBox.
                 rBox = pMain.Controls.Item(ctl).Controls(0)
                 rBox.Rtf = If(BoxText(iBox), "")
