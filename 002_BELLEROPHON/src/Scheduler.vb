@@ -296,12 +296,13 @@ Public Class Scheduler
 
         BoxText(index) = sText
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
                 Dim rBox As RichTextBox
-                rBox = pMain.Controls.Item(ctl)
+                rBox = pMain.Controls.Item(ctl).Controls(0)
                 rBox.Rtf = sText
             End If
         Next
