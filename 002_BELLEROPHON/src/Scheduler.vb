@@ -313,11 +313,12 @@ Public Class Scheduler
 
         cStdForeCol(index) = sCol
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
-                pMain.Controls.Item(ctl).ForeColor = sCol
+                pMain.Controls.Item(ctl).Controls(0).ForeColor = sCol
             End If
         Next
 
