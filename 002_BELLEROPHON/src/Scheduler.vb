@@ -328,11 +328,12 @@ Public Class Scheduler
 
         cStdBackCol(index) = sCol
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
-                pMain.Controls.Item(ctl).BackColor = sCol
+                pMain.Controls.Item(ctl).Controls(0).BackColor = sCol
             End If
         Next
 
