@@ -254,7 +254,8 @@ Partial Public Class frmReports2
                                         strEvalGroupValue = FixAllNullToString(rTotal.EvalField.Table,
                                                                                rTotal.EvalField.ActName,
                                                                                myRS.Fields.Item(rTotal.EvalField.Name).Value)
-                                        If myReportTotal.ResetFieldVal <> strEvalGroupValue Then
+                                        If myReportTotal.EvalFieldVal <> strEvalGroupValue Then
+                                            myReportTotal.EvalFieldVal = strEvalGroupValue
                                             blnFound = True
                                         End If
                                     Case "Change Of Group"
