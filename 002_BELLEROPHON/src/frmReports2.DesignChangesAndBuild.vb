@@ -772,10 +772,15 @@ Partial Public Class frmReports2
 
         Loop
         'end of this pass, replace array with ARRD
-
+        ' Totals and formulas that could not be placed (e.g. cyclic references) fire last, as they
+        ' stand, and stay in the report.
+        arrTotForm.AddRange(arrReportTotals)
+        arrTempReport.AddRange(arrReportTotals)
+        arrTotForm.AddRange(arrFormulae)
+        ArrD.AddRange(arrFormulae)
 
         arrReportTotals = arrTempReport
-        ' Both lists now hold only the items placed, in firing order.
+        ' Both lists now hold every item, in firing order.
         arrFormulae = ArrD
 
     End Sub

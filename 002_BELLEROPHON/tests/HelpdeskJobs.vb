@@ -482,6 +482,72 @@ Public Class HelpdeskJobs
         Assert.Equal("1.05", f.txtCalc.Text)
     End Sub
 
+    ' Report Creation Tool: a formula that adds to itself (Tally, 1, then edited to 1 + Tally), on a
+    ' report with a running total of a field, is still saved after the report is previewed.
+    <Fact>
+    Public Sub ReportCreationToolKeepsAFormulaOfItselfAfterAPreview()
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900091, "iASSIGNEDTO", "Engineer", "agHELPDESKJOBS")
+        s.Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO) VALUES (990911, 990911, 7)")
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub()
+                            ToolButton(f, "New").PerformClick()
+                            f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                            f.tabControlEdit.SelectedTabPage = f.XtraTabPage2
+                            f.bttnNewTotal.PerformClick()
+                        End Sub)
+            f.comboboxTotalType.SelectedItem = "Count"
+            f.radiogroupTotal.SelectedIndex = 0
+            Dim fields = DirectCast(f.lookupTotal.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
+            f.lookupTotal.ItemIndex = fields.FindIndex(Function(r) CStr(r("sFRFIELD")) = "Engineer")
+            Dim typed As String = Nothing
+            Dim said = s.Saying(Sub()
+                                    f.bttnAddTotal.PerformClick()
+                                    f.tabControlEdit.SelectedTabPage = f.tabPageFormulae
+                                    f.txtNewFormula.Text = "Tally"
+                                    f.radiogroupFormula.SelectedIndex = 0
+                                    f.bttnNewFormula.PerformClick()
+                                    ' (a double click on the formula's row opens the calculator)
+                                    Dim rows = Session.Find(Of DataGridView)(f.gridFormulaDetail)
+                                    Dim detail = rows.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.Tag Is f.gridviewFormulaDetail.Columns("Detail")).Index
+                                    Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                    f.bttnCalc1.PerformClick()
+                                    f.bttnSaveFormula.PerformClick()
+                                    f.gridviewFormulae.FocusedRowHandle = 0
+                                    f.bttnFormulaEdit.PerformClick()
+                                    Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                    f.bttnCalcPlus.PerformClick()
+                                    f.comboCalcFormulae.SelectedIndex = 0
+                                    Session.Invoke(Session.Find(Of ComboBox)(f.comboCalcFormulae), "OnDropDownClosed", EventArgs.Empty)
+                                    typed = f.txtCalc.Text
+                                    f.bttnSaveFormula.PerformClick()
+                                End Sub)
+            Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+            Assert.Equal("1+Tally", typed)
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Tally of jobs"))
+            ' (the preview, read on a thread of its own, is waited for until it ends or says something;
+            ' its progress timer divides by the count of records, which the thread first has to read)
+            Dim n = s.Boxes.Said.Count
+            Dim enabled = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Enabled).ToList()
+            s.Boxes.Run(Sub()
+                            f.designPanel.SelectedTabIndex = 1
+                            Threading.Thread.Sleep(2000)
+                            Dim until = DateTime.Now.AddSeconds(30)
+                            While f.barBttnThread.Enabled AndAlso s.Boxes.Said.Count = n AndAlso DateTime.Now < until
+                                Application.DoEvents()
+                            End While
+                            f.designPanel.SelectedTabIndex = 0
+                        End Sub)
+            ' (Mono leaves disabled the windows that a box shown by the preview's thread disabled)
+            enabled.ForEach(Sub(x) x.Enabled = True)
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Tally of jobs"))
+            Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agREPORTFORMULAE m JOIN agREPORTS r ON m.iREPORTID = r.SYSREPORTS WHERE r.sFILENAME = ?", "Tally of jobs"))
+        Finally
+            s.Sql("DELETE FROM agHELPDESKJOBS WHERE SYSHELPDESKJOBS = 990911")
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900091)
+        End Try
+    End Sub
+
     ' The row of a grid whose column holds text.
     Private Shared Function RowOf(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal column As String, ByVal text As String) As Integer
         Return Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, column)) = text)
