@@ -1562,11 +1562,11 @@ Public Class frmCRMFlowChart
     ''' <summary>
     ''' Enter applies a typed size. Above 15, a warning is shown. Below 15 and different from the
     ''' current size, and only in print layout, the chart is rebuilt as a new nested form that
-    ''' replaces all of this form's controls. Exactly 15 does nothing. CSng throws if the text is
+    ''' replaces all of this form's controls. Exactly 15 does nothing, and so does text that is
     ''' empty or not a number.
     ''' </summary>
     Private Sub cbTextSize_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cbTextSize.KeyDown
-        If e.KeyCode = System.Windows.Forms.Keys.Enter Then
+        If e.KeyCode = System.Windows.Forms.Keys.Enter And IsNumeric(cbTextSize.Text) Then
             If CSng(cbTextSize.Text) > 15 Then
                 cMsgBoxOK("OK", "The font size you've entered is too big please reduce it to below 15.", "Font Size Too Big", True, True)
             Else
@@ -1619,6 +1619,7 @@ Public Class frmCRMFlowChart
     ''' Applies the same rules as Enter in cbTextSize_KeyDown when a size is picked from the list.
     ''' </summary>
     Private Sub cbTextSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTextSize.SelectedIndexChanged
+        If Not IsNumeric(cbTextSize.Text) Then Exit Sub
         If CSng(cbTextSize.Text) > 15 Then
             cMsgBoxOK("OK", "The font size you've entered is too big please reduce it to below 15.", "Font Size Too Big", True, True)
         Else

@@ -1084,6 +1084,29 @@ Public Class SystemOptionsCrmJobs
         Assert.Contains("Name:FOLLOW UP" & vbLf & "Succ: NO TASK" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
     End Sub
 
+    ' Task Flow Chart of more than nine tasks: Scale Chart gives the chart that fits the screen, whose
+    ' text size can be typed; the size box cleared and Enter pressed leave that chart as it was.
+    <Fact>
+    Public Sub TaskFlowChartKeepsTheScaledChartWhenItsTextSizeIsCleared()
+        For i = 1 To 10
+            AddTask("Step " & i)
+        Next
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiCRMTaskFlowChart.PerformClick())
+        Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
+        Dim chart = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
+        Assert.Equal("Scale Chart", chart.btnSave.Text)
+        s.Boxes.Run(Sub() Session.Click(chart.btnSave))
+        Dim scaled = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
+        Assert.True(scaled.cbTextSize.Enabled)
+        s.Boxes.Run(Sub()
+                        scaled.cbTextSize.Text = ""
+                        Session.Invoke(scaled.cbTextSize, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                    End Sub)
+        Assert.Same(scaled, Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2))
+        Assert.Equal(8.0F, scaled.textSize)
+    End Sub
+
     ' My Shortcuts: the third of three shortcuts picked, the first deleted, Move Up puts the picked
     ' one above the second.
     <Fact>
