@@ -276,7 +276,7 @@ Public Class frmTargets
     Private Sub btNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNew.Click
         Dim dTotBudget As Double
 
-        If tbTarget.Text = "" Then
+        If Not IsNumeric(tbTarget.Text) Then
             dTotBudget = 0
         Else
             dTotBudget = tbTarget.Text

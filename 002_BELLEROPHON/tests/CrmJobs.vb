@@ -427,4 +427,13 @@ Public Class CrmJobs
         t = Session.Find(Of frmTargets)(s.OpenFresh("Analysis", "Performance Targets"))
         Assert.Equal("Retail push", CStr(t.dgvDiv.Rows(0).Cells(1).Value))
     End Sub
+
+    ' Performance Targets' New with a target typed with two dots (its box takes digits and dots)
+    ' asks for a valid target.
+    <Fact>
+    Public Sub PerformanceTargetsNewAsksForAValidTargetTypedWithTwoDots()
+        Dim t = Session.Find(Of frmTargets)(s.OpenFresh("Analysis", "Performance Targets"))
+        t.tbName.Text = "Typo push" : t.tbTarget.Text = "1..5"
+        Assert.Equal({"Please make sure you enter a valid New Target Name and Budget"}, s.Clicking(t.btNew))
+    End Sub
 End Class
