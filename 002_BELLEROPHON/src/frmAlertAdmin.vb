@@ -24,7 +24,8 @@ Public Class frmAlertAdmin
             Return 0
         Else
             rs.MoveFirst()
-            returnVal = rs.Fields(idField).Value
+            'an empty field (a staff member with no user) gives a zero as well
+            returnVal = FixNullInt(rs.Fields(idField).Value)
         End If
         Return returnVal
     End Function
