@@ -547,7 +547,8 @@ Public Class frmCRMFlowChart
             tmpZCY = 0
 
             ' Each task is visited twice: cc = 0 for its success child (column 3) and cc = 1 for
-            ' its failure child (column 4). A zero child id draws nothing for that pass.
+            ' its failure child (column 4). A zero child id draws nothing for that pass, nor does a
+            ' child with no box on this chart, whose position getChildCoOrd gives as 0,0.
             For cc As Integer = 0 To 1
                 red = rand.Next(0, 254)
                 green = rand.Next(0, 254)
@@ -581,7 +582,7 @@ Public Class frmCRMFlowChart
                         End If
                     End If
 
-                    If childFound Then
+                    If childFound And child1X > 0 Then
                         Dim tmpX1, tmpY1, tmpCX1, tmpCY1 As Integer
 
                         tmpX1 = 0

@@ -1026,8 +1026,9 @@ Public Class SystemOptionsCrmJobs
         Assert.Equal({"Please Select A Role."}, s.Clicking(roles.btnUpdate))
     End Sub
 
-    ' Task Admin with a customer task for the Sales Lead role filled in and Add clicked; gives the screen.
-    Private Function AddTask(ByVal name As String) As frmNewTask
+    ' Task Admin with a customer task for the Sales Lead role filled in (and what more is given) and
+    ' Add clicked; gives the screen.
+    Private Function AddTask(ByVal name As String, Optional ByVal more As Action(Of frmNewTask) = Nothing) As frmNewTask
         EnterJobRole()
         Dim m = s.SysMenu()
         s.Boxes.Run(Sub() m.bbiCRMTaskAdmin.PerformClick())
@@ -1040,6 +1041,7 @@ Public Class SystemOptionsCrmJobs
         f.ComboBoxEdit1.SelectedItem = "1 Day"
         f.txtStartDelay.Text = "0"
         f.txtTaskName.Text = name
+        If more IsNot Nothing Then more(f)
         s.Boxes.Run(Sub() Session.Click(f.SimpleButton3))
         Return f
     End Function
@@ -1105,6 +1107,37 @@ Public Class SystemOptionsCrmJobs
                     End Sub)
         Assert.Same(scaled, Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2))
         Assert.Equal(8.0F, scaled.textSize)
+    End Sub
+
+    ' Task Flow Chart of a task whose success child is a disabled task (so not on the chart) draws no
+    ' route for it: nowhere on the chart, below its key, is a line drawn in the key's blue.
+    <Fact>
+    Public Sub TaskFlowChartDrawsNoRouteToAChildNotOnTheChart()
+        AddTask("Hidden step", Sub(t) t.CheckEdit3.Checked = True)
+        AddTask("Parent step", Sub(t)
+                                   t.TextEdit9.Text = "Hidden"
+                                   s.Boxes.Run(Sub() Session.Click(t.SimpleButton9))
+                                   t.lsbTaskSearch.SelectedItem = "Hidden step"
+                                   s.Boxes.Run(Sub() Session.Click(t.SimpleButton6))
+                               End Sub)
+        Dim m = s.SysMenu()
+        s.Boxes.Run(Sub() m.bbiCRMTaskFlowChart.PerformClick())
+        Dim f = Session.Find(Of frmNewTask)(m.xtcSystem.SelectedTabPage)
+        Dim chart = Session.Find(Of frmCRMFlowChart)(f.XtraTabPage2)
+        Assert.Contains("Name:PARENT STEP" & vbLf & "Succ: HIDDEN STEP" & vbLf & "Fail: NO TASK", chart.pnlFlow.Controls.OfType(Of RichTextBox)().Select(Function(b) b.Text.Replace(vbCr, "")))
+        s.Boxes.Run(Sub() chart.pnlFlow.Refresh())
+        Dim shown = Drawing.Rectangle.Intersect(chart.XtraScrollableControl1.RectangleToScreen(chart.XtraScrollableControl1.ClientRectangle), Screen.PrimaryScreen.Bounds)
+        Dim below = chart.pnlFlow.PointToScreen(New Drawing.Point(0, chart.keyF.Bottom + 10)).Y
+        Dim blue As New List(Of Drawing.Point)
+        Using shot As New Drawing.Bitmap(shown.Width, shown.Height), g = Drawing.Graphics.FromImage(shot)
+            g.CopyFromScreen(shown.Location, Drawing.Point.Empty, shown.Size)
+            For y = Math.Max(0, below - shown.Top) To shown.Height - 1
+                For x = 0 To shown.Width - 1
+                    If shot.GetPixel(x, y).ToArgb() = Drawing.Color.Blue.ToArgb() Then blue.Add(New Drawing.Point(x, y))
+                Next
+            Next
+        End Using
+        Assert.Empty(blue)
     End Sub
 
     ' My Shortcuts: the third of three shortcuts picked, the first deleted, Move Up puts the picked
