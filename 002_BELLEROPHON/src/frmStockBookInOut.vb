@@ -320,8 +320,8 @@ Public Class frmStockBookInOut
         myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRS.RecordCount > 0 Then
             ' This hidden label carries the SYSID of the level row, and UpdateItem uses it as the
-            ' WHERE key for every level update. When no row is found, the label and the level
-            ' boxes keep what the previous selection left.
+            ' WHERE key for every level update. When no row is found, the label is cleared and the
+            ' level boxes show 0, so nothing of the previous selection is left to update.
             lblLvlID.Text = myRS.Fields("SYSID").Value
             'Max Level
             Try
@@ -345,6 +345,14 @@ Public Class frmStockBookInOut
             txtAlloc.Text = FixNullInt(myRS.Fields("sALLOCATED").Value)
             'Unallocated
             txtUnAlloc.Text = FixNullInt(myRS.Fields("sUNALLOCATED").Value)
+        Else
+            lblLvlID.Text = ""
+            txtMax.Text = "0"
+            txtMin.Text = "0"
+            txtCurr.Text = "0"
+            txtOnOrd.Text = "0"
+            txtAlloc.Text = "0"
+            txtUnAlloc.Text = "0"
         End If
         myRS.Close()
     End Sub
