@@ -385,11 +385,11 @@ Public Class frmStockBookInOut
 
     Private Sub UpdateItem(ByVal bUpdCurr As Boolean)
         Dim iBegQty As Long, iOnOrd As Long, iAlloc As Long, iCurr As Long, iTransID As Long
-        If gvLocations.FocusedRowHandle >= 0 Then
+        If gvLocations.FocusedRowHandle >= 0 And Val(txtQty.Text) <> 0 Then
             Dim myCmd As New OleDb.OleDbCommand
             myCmd.Connection = myDad.myOleConnection
             ' The sign of the quantity picks the transaction type: positive books in, negative
-            ' books out.
+            ' books out. A quantity of 0 has no type, so it books nothing.
             If Val(txtQty.Text) > 0 Then   'BOOK IN
                 myCmd.CommandText = "SELECT SYSSTOCKTRANSACTIONTYPE FROM AGSTOCKTRANSACTIONTYPE WHERE SDESC = 'BOOK IN'"
             End If

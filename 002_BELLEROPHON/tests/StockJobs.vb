@@ -554,6 +554,17 @@ Public Class StockJobs
         Assert.Equal({"3", "1"}, AtLocation(id, "BAYSHELF3", {"Cedar", "Larch"}))
     End Sub
 
+    ' Stock Book In/Out's update with a quantity of 0 books nothing: no further move is logged.
+    <Fact>
+    Public Sub StockBookInOutBooksNothingForAQuantityOfNothing()
+        Dim id = StockItemWithARange(632, "SHELF7", "Poplar")
+        Dim f = BookIn("SHELF7", "BINSHELF7", 5)
+        f.gvLocations.FocusedRowHandle = 0
+        f.txtQty.Value = 0
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
+        Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
+    End Sub
+
     ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
     ' StockTransactionsLast): Book In/Out's, Goods In's and Stock Take's, each with its type,
     ' quantity, range and the current level before and after it; a search by user name finds them.
