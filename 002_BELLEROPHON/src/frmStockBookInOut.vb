@@ -142,14 +142,20 @@ Public Class frmStockBookInOut
         myGC.DataSource = New DataTable("Clear")
         myGV.Columns.Clear()
 
-        sRangeColID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "RANGECOLID").ToString
-        sStockID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "STOCKID").ToString
+        If gvRangeCol.FocusedRowHandle >= 0 Then
+            sRangeColID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "RANGECOLID").ToString
+            sStockID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "STOCKID").ToString
 
-        If rgRangeCol.SelectedIndex = 1 Then 'Colours Used
-            ' In colour mode RANGECOLID is the s3COLOURS key, so it is swapped for the
-            ' s3STOCKCOLOURS SYSID. s3STOCKLOCLEVEL.sCOLOURID holds that SYSID for colours and the
-            ' range ID for ranges, matching the two joins in CheckLoc.
-            sRangeColID = GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & sStockID & " AND sCOLOURID=" & sRangeColID, myDad)
+            If rgRangeCol.SelectedIndex = 1 Then 'Colours Used
+                ' In colour mode RANGECOLID is the s3COLOURS key, so it is swapped for the
+                ' s3STOCKCOLOURS SYSID. s3STOCKLOCLEVEL.sCOLOURID holds that SYSID for colours and the
+                ' range ID for ranges, matching the two joins in CheckLoc.
+                sRangeColID = GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & sStockID & " AND sCOLOURID=" & sRangeColID, myDad)
+            End If
+        ElseIf bShowAll = False Then
+            ' With no range or colour chosen there are no item locations to list, so the grid
+            ' stays empty. Every location is still listed when asked for.
+            Exit Sub
         End If
 
         If bShowAll = False Then
@@ -385,7 +391,7 @@ Public Class frmStockBookInOut
 
     Private Sub UpdateItem(ByVal bUpdCurr As Boolean)
         Dim iBegQty As Long, iOnOrd As Long, iAlloc As Long, iCurr As Long, iTransID As Long
-        If gvLocations.FocusedRowHandle >= 0 And Val(txtQty.Text) <> 0 Then
+        If gvLocations.FocusedRowHandle >= 0 And gvRangeCol.FocusedRowHandle >= 0 And Val(txtQty.Text) <> 0 Then
             Dim myCmd As New OleDb.OleDbCommand
             myCmd.Connection = myDad.myOleConnection
             ' The sign of the quantity picks the transaction type: positive books in, negative
@@ -643,7 +649,7 @@ Public Class frmStockBookInOut
 
     Private Sub btnMoveItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveItems.Click
         'Remove the qty in one location and add the qty to the other location
-        If gvLocations.FocusedRowHandle >= 0 And gvAllLocations.FocusedRowHandle >= 0 Then
+        If gvLocations.FocusedRowHandle >= 0 And gvAllLocations.FocusedRowHandle >= 0 And gvRangeCol.FocusedRowHandle >= 0 Then
             Dim bShowError As Boolean = False
             If bShowError = False Then
                 If txtQtyMove.Text > gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "No At Loc") Then

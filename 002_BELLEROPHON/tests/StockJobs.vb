@@ -565,6 +565,24 @@ Public Class StockJobs
         Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agSTOCKTRANSACTION WHERE STOCKID = ?", id))
     End Sub
 
+    ' Stock Book In/Out, with no range or colour to list (no item found yet), lists every location
+    ' when "Only Show Locations Assigned to Item" is ticked off, and an update there books nothing.
+    <Fact>
+    Public Sub StockBookInOutListsEveryLocationWithNoRangeListed()
+        Dim l = Session.Find(Of frmLocations)(s.OpenFresh(Stock, "Locations"))
+        l.tbBase.Text = "BINSHELF8"
+        l.tbRow.Text = "1"
+        l.tbRack.Text = "A"
+        l.tbBay.Text = "1"
+        Assert.Empty(s.Saying(Sub() l.btnAddLoc.PerformClick()))
+        Dim f = Session.Find(Of frmStockBookInOut)(s.OpenFresh(Stock, "Stock Book In/Out"))
+        Assert.Equal(0, f.gvRangeCol.RowCount)
+        Tick(f.chkboxShowLocsForItem)
+        Assert.Equal(CInt(s.Scalar("SELECT COUNT(*) FROM s3STOCKLOCATIONS")), f.gvLocations.RowCount)
+        f.gvLocations.FocusedRowHandle = 0   ' (with no range to book it to, an update books nothing)
+        Assert.Empty(s.Saying(Sub() f.btnUpdateCurr.PerformClick()))
+    End Sub
+
     ' Stock Transactions lists the moves the screens of the other jobs made (it runs after them, see
     ' StockTransactionsLast): Book In/Out's, Goods In's and Stock Take's, each with its type,
     ' quantity, range and the current level before and after it; a search by user name finds them.
