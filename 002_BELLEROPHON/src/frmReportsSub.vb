@@ -131,8 +131,12 @@ Public Class frmReportsSub
                     If stringSplit(0) = "Static" Then
                         ' Position 1 of a static tag is the SYSREPORTSTATIC id.
                         If stringSplit(1).ToString = dtRow.Item("SYSREPORTSTATIC").ToString Then
-                            dtRow.Item("Value Type") = stringSplit(3)
-                            dtRow.Item("Value") = stringSplit(4)
+                            ' The name and the value are written as they are and may hold commas,
+                            ' so the type comes after as many parts as the row's own name has, and
+                            ' the value is all that follows the type.
+                            Dim iType As Integer = 3 + UBound(Split(dtRow.Item("sNAME").ToString, ","))
+                            dtRow.Item("Value Type") = stringSplit(iType)
+                            dtRow.Item("Value") = Join(stringSplit.Skip(iType + 1).ToArray(), ",")
                             boolHold = True
                         Else
                             j = j + 1
@@ -439,7 +443,8 @@ Public Class frmReportsSub
                     Dim calTemp As New DevExpress.XtraReports.UI.CalculatedField()
                     ' The static tag is "Static,SYSREPORTSTATIC,sNAME,Value Type,Value". For
                     ' example, "Static,3,Total,Defined Value,10" is read back in LoadReportDetails
-                    ' as type index 3 and value index 4.
+                    ' as type "Defined Value" and value "10", also where the name or value holds a
+                    ' comma.
                     strStaticVal = "Static," & mySubStaticTable.Rows(i).Item("SYSREPORTSTATIC").ToString + "," + _
                         mySubStaticTable.Rows(i).Item("sNAME").ToString + "," + _
                         mySubStaticTable.Rows(i).Item("Value Type").ToString + "," + _

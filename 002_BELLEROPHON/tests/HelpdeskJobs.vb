@@ -313,6 +313,34 @@ Public Class HelpdeskJobs
                       End Sub)
     End Sub
 
+    ' Report Creation Tool, a sub-report's source (the report picker its property opens): a static
+    ' value whose name and value hold a comma (Defined Value "1,5"), OK, shows the same type and
+    ' value when the picker opens again.
+    <Fact>
+    Public Sub ReportCreationToolKeepsACommaInASubReportsStaticValue()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        Assert.Contains("Report Saved Successfully", SaveAs(f, "Rates"))
+        s.Sql("INSERT INTO agREPORTSTATIC (SYSREPORTSTATIC, sNAME, SYSREPORTS) SELECT 900011, ?, SYSREPORTS FROM agREPORTS WHERE sFILENAME = ?", "Rate, net", "Rates")
+        Dim caller As New frmReports2.ReportSourceRepxEditor
+        Dim picker As frmReportsSub = Nothing
+        For Each pass In {1, 2}
+            picker = New frmReportsSub With {.myDad = s.Main, .myMum = f, .myCaller = caller}
+            s.WithDialog(Of frmReportsSub)(Sub() picker.ShowDialog(),
+                Sub(d)
+                    If pass = 2 Then
+                        Session.Click(d.bttnCancel)
+                        Return
+                    End If
+                    d.gridViewReports.FocusedRowHandle = RowOf(d.gridViewReports, "sFILENAME", "Rates")
+                    d.gridviewStatic.SetRowCellValue(0, "Value Type", "Defined Value")
+                    d.gridviewStatic.SetRowCellValue(0, "Value", "1,5")
+                    Session.Click(d.bttnOK)
+                End Sub)
+        Next
+        Assert.Equal({"Defined Value", "1,5"}, {"Value Type", "Value"}.Select(Function(c) Convert.ToString(picker.gridviewStatic.GetRowCellValue(0, c))))
+    End Sub
+
     ' The names of the reports kept in agREPORTS.
     Private Function ReportNames() As List(Of String)
         Dim names As New List(Of String)
