@@ -173,6 +173,7 @@ Partial Public Class frmReportRelations
                                     lngdeleteids &= " OR SYSREPORTFIELDSDET=" & myRead2("SYSREPORTFIELDSDET").ToString
                                 End If
                             End While
+                            myRead2.Close()
                             ' A chain that leads back to a table already walked ends there.
                             If lstWalked.Contains(strTable) Then bln = False
                         End While
@@ -186,6 +187,7 @@ Partial Public Class frmReportRelations
                         End If
 
                     End While
+                    myRead1.Close()
 
                     myExecString = "DELETE FROM agREPORTLINKS WHERE" & _
                     " SYSREPORTLINKS=" & lgLinkID.ToString & " OR iLINKID=" & lgLinkID.ToString

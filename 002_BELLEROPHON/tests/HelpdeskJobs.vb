@@ -313,6 +313,34 @@ Public Class HelpdeskJobs
                       End Sub)
     End Sub
 
+    ' Relationships: links that a report field uses, removed one after the other (Links, Remove,
+    ' Yes), leave none of the removal's reads open, so the second takes no more connections to the
+    ' server than the first.
+    <Fact>
+    Public Sub ReportRelationsRemovesLinksWithNoReadLeftOpen()
+        WithRelations(Sub(r)
+                          For Each field In {"iASSIGNEDTO", "iREQUESTFROM"}
+                              s.Clicking(r.bttnAddLink)
+                              r.comboTable1.SelectedItem = "agHELPDESKJOBS" : r.comboField1.SelectedItem = field
+                              r.comboTable2.SelectedItem = "s3STAFF" : r.comboField2.SelectedItem = "SYSID"
+                              Assert.Empty(s.Clicking(r.bttnSaveLink))
+                          Next
+                          AddStaffNameField(r)
+                          For Each field In {"iASSIGNEDTO", "iREQUESTFROM"}
+                              r.gridviewAddLink.FocusedRowHandle = RowOf(r.gridviewAddLink, "Field 2", field)
+                              Assert.Empty(s.Clicking(r.bttnAddFieldLink))
+                          Next
+                          Dim connections As New List(Of String)
+                          For Each link In {1, 2}
+                              r.gridviewLinks.FocusedRowHandle = 0
+                              Assert.Equal({"Remove the selected link?"}, s.Clicking(r.bttnRemoveLink))
+                              connections.Add(s.Scalar("SELECT COUNT(*) FROM pg_stat_activity WHERE datname = current_database()"))
+                          Next
+                          Assert.Equal(0, r.gridviewLinks.RowCount)
+                          Assert.Equal(connections(0), connections(1))
+                      End Sub)
+    End Sub
+
     ' Report Creation Tool, a sub-report's source (the report picker its property opens): a static
     ' value whose name and value hold a comma (Defined Value "1,5"), OK, shows the same type and
     ' value when the picker opens again.
