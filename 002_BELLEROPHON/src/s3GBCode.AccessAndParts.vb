@@ -418,7 +418,7 @@ Partial Module s3GBCode
                     rs.ActiveConnection = myMain.myConnection
                     rs.Open(mySql)
                     While rs.EOF = False
-                        Dim myQty As Integer = rs.Fields("bQTY").Value
+                        Dim myQty As Integer = If(IsDBNull(rs.Fields("bQTY").Value), 1, rs.Fields("bQTY").Value)
                         ' Quantities multiply down the tree: a sub-assembly with quantity 2 whose
                         ' child has quantity 3 yields 6 entries.
                         For i = 1 To myQty
@@ -437,7 +437,7 @@ Partial Module s3GBCode
                 rs.ActiveConnection = myMain.myConnection
                 rs.Open(mySql)
                 While rs.EOF = False
-                    Dim myQty As Integer = rs.Fields("bQTY").Value
+                    Dim myQty As Integer = If(IsDBNull(rs.Fields("bQTY").Value), 1, rs.Fields("bQTY").Value)
                     ' The unit's own row (bCHILD = STOCKID, which Stock Records writes for every code) is no part of it.
                     If rs.Fields("bCHILD").Value = STOCKID Then myQty = 0
                     For i = 1 To myQty
