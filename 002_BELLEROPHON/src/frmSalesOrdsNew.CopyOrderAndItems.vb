@@ -232,7 +232,7 @@ Partial Public Class frmSalesOrdsNew
             Loop
             rstLine.Close()
         Else
-            CopyBlanketOrderItems(MyOrder, iNewOrdNo)
+            CopyBlanketOrderItems(MyOrder, iNewOrdNo, iErrors)
         End If
         If iErrors > 0 Then pErrors.Visible = True
         If bBORD Then
@@ -255,7 +255,7 @@ Partial Public Class frmSalesOrdsNew
 
         Return myOrderList
     End Function
-    Private Sub CopyBlanketOrderItems(ByVal myOrdNo As String, ByVal myNewOrdNo As String)
+    Private Sub CopyBlanketOrderItems(ByVal myOrdNo As String, ByVal myNewOrdNo As String, ByRef iErrors As Short)
         Dim rst As New ADODB.Recordset
         Dim myCheckID As Long = 0
         Dim i As Integer
@@ -268,7 +268,7 @@ Partial Public Class frmSalesOrdsNew
                 myCheckID = rst.Fields("SYSID").Value
                 For i = 0 To arrCALLOFFITEMS.GetUpperBound(0)
                     If (myCheckID = arrCALLOFFITEMS(i).ID) Then
-                        CopyItem(arrCALLOFFITEMS(i).QTY, rst.Fields("sITEM").Value.ToString, rst.Fields("sRANGE").Value.ToString, rst.Fields("sCARCASS").Value.ToString, myNewOrdNo, myCheckID)
+                        CopyItem(arrCALLOFFITEMS(i).QTY, rst.Fields("sITEM").Value.ToString, rst.Fields("sRANGE").Value.ToString, rst.Fields("sCARCASS").Value.ToString, myNewOrdNo, myCheckID, iErrors)
                         Exit For
                     End If
                 Next
@@ -277,9 +277,8 @@ Partial Public Class frmSalesOrdsNew
         End If
         rst.Close()
     End Sub
-    Private Sub CopyItem(ByVal myQty As Integer, ByVal myItem As String, ByVal myRange As String, ByVal myCol As String, ByVal myNewOrdNo As String, ByVal myItemID As String)
+    Private Sub CopyItem(ByVal myQty As Integer, ByVal myItem As String, ByVal myRange As String, ByVal myCol As String, ByVal myNewOrdNo As String, ByVal myItemID As String, ByRef iErrors As Short)
         Dim myErr As String
-        Dim iErrors As Integer = 0
         myErr = CheckRangeCarc(myItem, myRange, myCol, False)
         Dim myCMD As String = ""
         If myErr = "OK" Then

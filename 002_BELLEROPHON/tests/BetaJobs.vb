@@ -583,6 +583,77 @@ Public Class BetaJobs
         Dim copied = Text.RegularExpressions.Regex.Match(s.Clicking(f.btnCopyOrder).Last(), "SO(\d+)").Groups(1).Value
         Assert.Equal(s.Scalar("SELECT SYSID FROM s3RANGES WHERE rRANGENAME = ?", "Cottage"), s.Scalar("SELECT sDEFRANGE FROM s3ORDERINFO WHERE sORDERID = ?", copied))
     End Sub
+
+    ' Sales New: a blanket order's line whose item has since been unpublished (Stock Records) is
+    ' called off (Call Off Items on the line picked, its whole quantity, Convert Items to an Order,
+    ' Yes): the item is not copied, and the call-off tells of the error.
+    <Fact>
+    Public Sub SalesNewCallOffCountsAnItemItCouldNotCopy()
+        EnterShared()
+        ' (a stock type for the item, as Stock Types adds it)
+        Dim types = Session.Find(Of frmStockTypes)(s.OpenFresh("Stock & M.R.P", "Stock Types"))
+        types.txtCode.Text = "52" : types.txtDesc.Text = "Fronts" : types.chkboxSplit.Checked = False
+        Assert.Empty(s.Clicking(types.btnAddNew))
+        Dim door = StockItem("CALLDOOR", "Harbour", 20, "Fronts", "Ivory")
+        ' (sold for kitchens, as the details page of Stock Records' newer item screen ticks it)
+        s.Sql("INSERT INTO agSTOCKAVAILABILITY (SYSSTOCKAVAILABILITY, STOCKID, STOCKTYPE) VALUES (?, ?, 1)", 990590, door)
+        Dim m = SalesOrders()
+        Dim f = Place(New frmSalesOrdsNew With {.myDad = s.Main, .mymum = m, .MainForm = m}, m.xtcSalesOrders, "Sales New", Sub(x) x.FormStart(""))
+        m.bSalesNew1 = True
+        s.Clicking(f.btnStartNew)
+        Dim ord = f.lblORDERNO.Text.Substring(2)
+        f.txtCustRefNo.Text = "Birch"
+        Assert.Empty(Key(f.txtCustRefNo, Keys.Enter))
+        s.Clicking(f.btnUseCustDetails)
+        s.Clicking(f.btnCopyFromCust)
+        f.txtSalesPerson.Text = "Sally Sales"
+        f.txtCustRef.Text = "Harbour kitchen"
+        f.txtDefRange.Text = "Harbour"
+        f.txtDefCarcass.Text = "Ivory"
+        For Each l In {({f.txtLevel1, "KITCHEN"}), ({f.txtLevel2, "STANDARD"}), ({f.txtLevel3, "NORMAL"}), ({f.txtLevel4, "INVOICE"}), ({f.txtLevel5, "NONE"}), ({f.txtLevel6, "NEW"}), ({f.txtLevel7, "FULL"})}
+            DirectCast(l(0), DevExpress.XtraEditors.ComboBoxEdit).SelectedItem = l(1)
+        Next
+        Assert.Equal({"Update the Order Information?", "Order Information Updated."}, s.Clicking(f.btnUpdateInfo))
+        f.txtFindSO.Text = ord
+        Key(f.txtFindSO, Keys.Enter) ' (it may tell of no invoice values: it opens all the same)
+        f.txtItem.Text = "CALLDOOR"
+        Assert.Empty(Key(f.txtItem, Keys.Enter))
+        f.txtQty.Text = "2"
+        Assert.Empty(s.Clicking(f.btnAddItem))
+        ' (the program's own dialogs: the blanket order's expiry date, today as offered, and the
+        ' quantities to call off)
+        Dim busy = False
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If busy Then Return
+                               busy = True
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                   Dim b = Session.All(Of DevExpress.XtraEditors.SimpleButton)(d).FirstOrDefault(Function(x) (d.Text.StartsWith("Select an Expiry Date") AndAlso x.Text = "Ok") OrElse (d.Text.StartsWith("Call Off Items") AndAlso x.Text = "Convert Items to an Order"))
+                                   If b IsNot Nothing Then b.PerformClick()
+                               Next
+                               busy = False
+                           End Sub
+        t.Start()
+        Dim said As List(Of String)
+        Try
+            s.Boxes.Run(Sub() f.tcNewOrder.SelectedTabPage = f.tpPricing)
+            Assert.Equal({"Are you sure you want to Convert this Order to a Blanket Type Order? This will Lock the Order from further changes."}, s.Clicking(f.btnConvBlanket))
+            Dim r = Session.Find(Of frmStockRecords)(s.OpenFresh("Stock & M.R.P", "Stock Records"))
+            Assert.Empty(s.Clicking(r.btEdit))
+            r.tbCode.Text = "CALLDOOR"
+            Assert.Empty(s.Clicking(r.bCodeSearch))
+            Assert.Empty(ClickOn(r.cPub))
+            s.Boxes.Run(Sub() f.GridViewOrdItemsP.SelectRow(0))
+            said = s.Clicking(f.btnCallOffItems)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("Are you sure you want to Convert these Items to an Order?", said.First())
+        ' (its errors listed, the item's among them, and counted)
+        Dim errors = f.rtErrors.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).ToList()
+        Assert.Contains("CALLDOOR : Product not published", errors)
+        Assert.EndsWith(vbNewLine & errors.Count & " errors encountered.", said.Last())
+    End Sub
 End Class
 
 ' Security Codes, on a database of its own: its refusal wants a list with no sales staff in it yet.
