@@ -321,9 +321,9 @@ Public Class frmDocumentStore
             dSet = New DataSet
             da.Fill(dSet, "DocHistory")
             ' Making this column writable lets the grid accept a tick, which raises
-            ' CellValueChanging. Counting from Document ID, index 7 is Current Version, except for
-            ' Sales Order, where the extra Version column takes index 7.
-            dSet.Tables("DocHistory").Columns(7).ReadOnly = False
+            ' CellValueChanging. It is found by name, as Sales Order's extra Version column moves
+            ' it along by one.
+            dSet.Tables("DocHistory").Columns("Current Version").ReadOnly = False
             grdDocHist.DataSource = dSet.Tables("DocHistory")
             grdDocsHistView.Columns("Upload Date").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
             ' Day first, 24-hour time.
