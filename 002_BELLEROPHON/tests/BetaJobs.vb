@@ -649,10 +649,9 @@ Public Class BetaJobs
             t.Stop()
         End Try
         Assert.Equal("Are you sure you want to Convert these Items to an Order?", said.First())
-        ' (its errors listed, the item's among them, and counted)
-        Dim errors = f.rtErrors.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).ToList()
-        Assert.Contains("CALLDOOR : Product not published", errors)
-        Assert.EndsWith(vbNewLine & errors.Count & " errors encountered.", said.Last())
+        ' (its one error listed and counted: the order itself is copied)
+        Assert.Equal({"CALLDOOR : Product not published"}, f.rtErrors.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.EndsWith(vbNewLine & "1 errors encountered.", said.Last())
     End Sub
 End Class
 
