@@ -48,7 +48,7 @@ Module s3GBCode
                     myRS.ActiveConnection = myMain.myConnection
                     myRS.Open(mySQL)
                     Do While Not myRS.EOF
-                        qty = CInt(myRS.Fields("bQTY").Value)
+                        qty = CInt(If(IsDBNull(myRS.Fields("bQTY").Value), 1, myRS.Fields("bQTY").Value))
                         Dim myList2 As ListView
                         For i = 1 To qty
                             Dim m As Integer
@@ -71,7 +71,7 @@ Module s3GBCode
                 myRS2.ActiveConnection = myMain.myConnection
                 myRS2.Open(mySQL2)
                 Do While Not myRS2.EOF
-                    qty = CInt(myRS2.Fields("bQTY").Value)
+                    qty = CInt(If(IsDBNull(myRS2.Fields("bQTY").Value), 1, myRS2.Fields("bQTY").Value))
                     For i = 1 To qty
                         Dim m As Integer
                         myList2 = GetMyPartsWithBOMID(myRS2.Fields("bCHILD").Value, myMain, myRS2.Fields("SYSID").Value)
