@@ -49,6 +49,8 @@ Module s3GBCode
                     myRS.Open(mySQL)
                     Do While Not myRS.EOF
                         qty = CInt(If(IsDBNull(myRS.Fields("bQTY").Value), 1, myRS.Fields("bQTY").Value))
+                        ' The child's own row (bCHILD = ChildID, which Stock Records writes for every code) is no part of it.
+                        If myRS.Fields("bCHILD").Value = ChildID Then qty = 0
                         Dim myList2 As ListView
                         For i = 1 To qty
                             Dim m As Integer
@@ -72,6 +74,8 @@ Module s3GBCode
                 myRS2.Open(mySQL2)
                 Do While Not myRS2.EOF
                     qty = CInt(If(IsDBNull(myRS2.Fields("bQTY").Value), 1, myRS2.Fields("bQTY").Value))
+                    ' The unit's own row (bCHILD = STOCKID, which Stock Records writes for every code) is no part of it.
+                    If myRS2.Fields("bCHILD").Value = STOCKID Then qty = 0
                     For i = 1 To qty
                         Dim m As Integer
                         myList2 = GetMyPartsWithBOMID(myRS2.Fields("bCHILD").Value, myMain, myRS2.Fields("SYSID").Value)

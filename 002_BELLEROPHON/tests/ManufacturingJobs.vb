@@ -715,6 +715,42 @@ Public Class ManufacturingJobs
         End Try
     End Sub
 
+    ' Opening an order not yet exploded explodes it: a unit whose bill of materials still holds its
+    ' own row (Stock Records writes one for every new code, and its BOM import adds parts without
+    ' taking it away) besides one bought-in leg gives the leg once.
+    <Fact>
+    Public Sub FactoryOrdersShopFloorExplodesAUnitListedInItsOwnBillOfMaterials()
+        Item("BU450", "Base unit 450", "Base unit 450mm", "Units")
+        Item("LG150", "Leg 150", "Leg 150", "Units", madeIn:=False)
+        ' (the leg found again and sold in Classic)
+        Dim st = StockRecords()
+        st.tbCode.Text = "LG150"
+        Assert.Empty(s.Clicking(st.bCodeSearch))
+        Assert.Equal({"Please rememeber to add relevant Supplier information for this product for the Ranges you have added."}, s.PickingRow("Classic", Sub() s.Clicking(st.btAddRange)))
+        Bom("BU450", "LG150", 1)
+        ' (the unit's own row, as Stock Records writes it for a new code and its BOM import keeps it)
+        s.Sql("INSERT INTO s3BILLOFMATERIALS (SYSID, bSTOCKID, bCHILD, bQTY, bHANDING) VALUES (?, ?, ?, ?, (SELECT SYSID FROM s3ORDERHANDING WHERE hCODE = ?))", 900845, Id("BU450"), Id("BU450"), 1, "U")
+        ' (a live order of one such unit in White and Classic due tomorrow, not yet exploded, by SQL as above)
+        s.Sql("INSERT INTO s3ORDERS (SYSID, CUSTID, USERID, ORDDATE, ORDSTATUS, ORDPROGRESS, LEGACYNO, ORDCUT, EXPLODED) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
+            900846, customer, 1, Today.ToString("MM/dd/yyyy"), 3, 4, "LEG-11", "False", "False")
+        s.Sql("INSERT INTO s3ORDERINFO (SYSID, sORDERID, sDEFCARC, sACTDATE) VALUES (?, ?, ?, ?)", 900846, 900846, white, Today.AddDays(1).ToString("MM/dd/yyyy"))
+        s.Sql("INSERT INTO s3ORDERTYPE (SYSID, sORDID, sLEVEL1, sLEVEL3) VALUES (?, ?, ?, ?)", 900846, 900846, 1, 3)
+        s.Sql("INSERT INTO s3ORDERDETAIL (SYSID, sORDERID, sITEM, sQTY, sCARCASS, sRANGE) VALUES (?, ?, ?, ?, ?, ?)", 900847, 900846, Id("BU450"), 1, white, classic)
+        Try
+            Dim f = Session.Find(Of frmFactOrders2SF)(Open("Factory Orders Shop Floor"))
+            f.dtpTo.Value = Today.AddDays(30)
+            s.Boxes.Run(Sub() f.btnRefreshList.PerformClick())
+            f.lviewFactOrders.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "SO900846").Selected = True
+            s.Boxes.Run(Sub() Session.Invoke(f.lviewFactOrders, "OnDoubleClick", EventArgs.Empty))
+            Assert.Equal({Id("LG150") & "|1"}, Rows("SELECT sITEM, sQTY FROM s3ORDERDETAIL WHERE sPARENT = ?", 900847))
+        Finally
+            s.Sql("DELETE FROM s3ORDERDETAIL WHERE sORDERID = ?", 900846)
+            s.Sql("DELETE FROM s3ORDERTYPE WHERE sORDID = ?", 900846)
+            s.Sql("DELETE FROM s3ORDERINFO WHERE sORDERID = ?", 900846)
+            s.Sql("DELETE FROM s3ORDERS WHERE SYSID = ?", 900846)
+        End Try
+    End Sub
+
     ' Print Bar Codes of the listed orders (Factory Orders, Factory Orders Shop Floor) finds no
     ' printer on this machine, tries the default one and says it could not print.
     <Theory>
