@@ -164,8 +164,8 @@ Public Class Scheduler
                 Dim btDate As New [Label]
                 numButtons = numButtons + 1
                 btDate.Text = Format(dStartDate.AddDays(numButtons), "d MMMM")
-                ' The click handler copies this Tag into SelectedDate. UpdateSched changes the
-                ' Text only.
+                ' The click handler copies this Tag into SelectedDate. UpdateSched moves the Tag
+                ' with the Text.
                 btDate.Tag = dStartDate.AddDays(numButtons) 'Data relativa al giorno di riferimento
                 btDate.TextAlign = ContentAlignment.MiddleCenter
                 btDate.Width = (pMain.Width / 7) - 0 ' 5, x margini
@@ -254,8 +254,6 @@ Public Class Scheduler
 
     Public Sub UpdateSched()
 
-        InitBoxCols()
-
         ' iBox starts at 0 so the first panel reads index 1. The day counters start at -1 so the
         ' first offset is 0.
         Dim iBox As Integer = 0 ' control index
@@ -271,9 +269,13 @@ Public Class Scheduler
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "d" Then
                 dateOffset = dateOffset + 1
                 pMain.Controls.Item(ctl).Text = Format(dStartDate.AddDays(dateOffset), "d MMMM")
+                pMain.Controls.Item(ctl).Tag = dStartDate.AddDays(dateOffset)
             End If
             If Mid(pMain.Controls.Item(ctl).Name, 1, 1) = "p" Then
                 iBox = iBox + 1
+                ' The back colours follow the day names, which the "y" headers before the panels
+                ' hold by now.
+                If iBox = 1 Then InitBoxCols()
                 ' Each panel's only child is its RichTextBox.
                 rBox = pMain.Controls.Item(ctl).Controls(0)
                 rBox.Rtf = If(BoxText(iBox), "")
@@ -294,12 +296,13 @@ Public Class Scheduler
 
         BoxText(index) = sText
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
                 Dim rBox As RichTextBox
-                rBox = pMain.Controls.Item(ctl)
+                rBox = pMain.Controls.Item(ctl).Controls(0)
                 rBox.Rtf = sText
             End If
         Next
@@ -310,11 +313,12 @@ Public Class Scheduler
 
         cStdForeCol(index) = sCol
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
-                pMain.Controls.Item(ctl).ForeColor = sCol
+                pMain.Controls.Item(ctl).Controls(0).ForeColor = sCol
             End If
         Next
 
@@ -324,11 +328,12 @@ Public Class Scheduler
 
         cStdBackCol(index) = sCol
 
-        Dim sName As String = "b" + index.ToString()
+        ' The box is the only child of its panel "p" + index.
+        Dim sName As String = "p" + index.ToString()
 
         For ctl As Integer = 0 To pMain.Controls.Count - 1
             If pMain.Controls.Item(ctl).Name = sName Then
-                pMain.Controls.Item(ctl).BackColor = sCol
+                pMain.Controls.Item(ctl).Controls(0).BackColor = sCol
             End If
         Next
 

@@ -142,14 +142,20 @@ Public Class frmStockBookInOut
         myGC.DataSource = New DataTable("Clear")
         myGV.Columns.Clear()
 
-        sRangeColID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "RANGECOLID").ToString
-        sStockID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "STOCKID").ToString
+        If gvRangeCol.FocusedRowHandle >= 0 Then
+            sRangeColID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "RANGECOLID").ToString
+            sStockID = gvRangeCol.GetRowCellValue(gvRangeCol.FocusedRowHandle, "STOCKID").ToString
 
-        If rgRangeCol.SelectedIndex = 1 Then 'Colours Used
-            ' In colour mode RANGECOLID is the s3COLOURS key, so it is swapped for the
-            ' s3STOCKCOLOURS SYSID. s3STOCKLOCLEVEL.sCOLOURID holds that SYSID for colours and the
-            ' range ID for ranges, matching the two joins in CheckLoc.
-            sRangeColID = GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & sStockID & " AND sCOLOURID=" & sRangeColID, myDad)
+            If rgRangeCol.SelectedIndex = 1 Then 'Colours Used
+                ' In colour mode RANGECOLID is the s3COLOURS key, so it is swapped for the
+                ' s3STOCKCOLOURS SYSID. s3STOCKLOCLEVEL.sCOLOURID holds that SYSID for colours and the
+                ' range ID for ranges, matching the two joins in CheckLoc.
+                sRangeColID = GetID("SYSID", "s3STOCKCOLOURS", "sSTOCKID=" & sStockID & " AND sCOLOURID=" & sRangeColID, myDad)
+            End If
+        ElseIf bShowAll = False Then
+            ' With no range or colour chosen there are no item locations to list, so the grid
+            ' stays empty. Every location is still listed when asked for.
+            Exit Sub
         End If
 
         If bShowAll = False Then
@@ -320,8 +326,8 @@ Public Class frmStockBookInOut
         myRS.Open(mySQL, myDad.myConnection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockUnspecified)
         If myRS.RecordCount > 0 Then
             ' This hidden label carries the SYSID of the level row, and UpdateItem uses it as the
-            ' WHERE key for every level update. When no row is found, the label and the level
-            ' boxes keep what the previous selection left.
+            ' WHERE key for every level update. When no row is found, the label is cleared and the
+            ' level boxes show 0, so nothing of the previous selection is left to update.
             lblLvlID.Text = myRS.Fields("SYSID").Value
             'Max Level
             Try
@@ -345,6 +351,14 @@ Public Class frmStockBookInOut
             txtAlloc.Text = FixNullInt(myRS.Fields("sALLOCATED").Value)
             'Unallocated
             txtUnAlloc.Text = FixNullInt(myRS.Fields("sUNALLOCATED").Value)
+        Else
+            lblLvlID.Text = ""
+            txtMax.Text = "0"
+            txtMin.Text = "0"
+            txtCurr.Text = "0"
+            txtOnOrd.Text = "0"
+            txtAlloc.Text = "0"
+            txtUnAlloc.Text = "0"
         End If
         myRS.Close()
     End Sub
@@ -377,11 +391,11 @@ Public Class frmStockBookInOut
 
     Private Sub UpdateItem(ByVal bUpdCurr As Boolean)
         Dim iBegQty As Long, iOnOrd As Long, iAlloc As Long, iCurr As Long, iTransID As Long
-        If gvLocations.FocusedRowHandle >= 0 Then
+        If gvLocations.FocusedRowHandle >= 0 And gvRangeCol.FocusedRowHandle >= 0 And Val(txtQty.Text) <> 0 Then
             Dim myCmd As New OleDb.OleDbCommand
             myCmd.Connection = myDad.myOleConnection
             ' The sign of the quantity picks the transaction type: positive books in, negative
-            ' books out.
+            ' books out. A quantity of 0 has no type, so it books nothing.
             If Val(txtQty.Text) > 0 Then   'BOOK IN
                 myCmd.CommandText = "SELECT SYSSTOCKTRANSACTIONTYPE FROM AGSTOCKTRANSACTIONTYPE WHERE SDESC = 'BOOK IN'"
             End If
@@ -635,7 +649,7 @@ Public Class frmStockBookInOut
 
     Private Sub btnMoveItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveItems.Click
         'Remove the qty in one location and add the qty to the other location
-        If gvLocations.FocusedRowHandle >= 0 And gvAllLocations.FocusedRowHandle >= 0 Then
+        If gvLocations.FocusedRowHandle >= 0 And gvAllLocations.FocusedRowHandle >= 0 And gvRangeCol.FocusedRowHandle >= 0 Then
             Dim bShowError As Boolean = False
             If bShowError = False Then
                 If txtQtyMove.Text > gvLocations.GetRowCellValue(gvLocations.FocusedRowHandle, "No At Loc") Then

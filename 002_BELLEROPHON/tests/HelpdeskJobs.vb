@@ -313,6 +313,62 @@ Public Class HelpdeskJobs
                       End Sub)
     End Sub
 
+    ' Relationships: links that a report field uses, removed one after the other (Links, Remove,
+    ' Yes), leave none of the removal's reads open, so the second takes no more connections to the
+    ' server than the first.
+    <Fact>
+    Public Sub ReportRelationsRemovesLinksWithNoReadLeftOpen()
+        WithRelations(Sub(r)
+                          For Each field In {"iASSIGNEDTO", "iREQUESTFROM"}
+                              s.Clicking(r.bttnAddLink)
+                              r.comboTable1.SelectedItem = "agHELPDESKJOBS" : r.comboField1.SelectedItem = field
+                              r.comboTable2.SelectedItem = "s3STAFF" : r.comboField2.SelectedItem = "SYSID"
+                              Assert.Empty(s.Clicking(r.bttnSaveLink))
+                          Next
+                          AddStaffNameField(r)
+                          For Each field In {"iASSIGNEDTO", "iREQUESTFROM"}
+                              r.gridviewAddLink.FocusedRowHandle = RowOf(r.gridviewAddLink, "Field 2", field)
+                              Assert.Empty(s.Clicking(r.bttnAddFieldLink))
+                          Next
+                          Dim connections As New List(Of String)
+                          For Each link In {1, 2}
+                              r.gridviewLinks.FocusedRowHandle = 0
+                              Assert.Equal({"Remove the selected link?"}, s.Clicking(r.bttnRemoveLink))
+                              connections.Add(s.Scalar("SELECT COUNT(*) FROM pg_stat_activity WHERE datname = current_database()"))
+                          Next
+                          Assert.Equal(0, r.gridviewLinks.RowCount)
+                          Assert.Equal(connections(0), connections(1))
+                      End Sub)
+    End Sub
+
+    ' Report Creation Tool, a sub-report's source (the report picker its property opens): a static
+    ' value whose name and value hold a comma (Defined Value "1,5"), OK, shows the same type and
+    ' value when the picker opens again.
+    <Fact>
+    Public Sub ReportCreationToolKeepsACommaInASubReportsStaticValue()
+        Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+        s.Boxes.Run(Sub() ToolButton(f, "New").PerformClick())
+        Assert.Contains("Report Saved Successfully", SaveAs(f, "Rates"))
+        s.Sql("INSERT INTO agREPORTSTATIC (SYSREPORTSTATIC, sNAME, SYSREPORTS) SELECT 900011, ?, SYSREPORTS FROM agREPORTS WHERE sFILENAME = ?", "Rate, net", "Rates")
+        Dim caller As New frmReports2.ReportSourceRepxEditor
+        Dim picker As frmReportsSub = Nothing
+        For Each pass In {1, 2}
+            picker = New frmReportsSub With {.myDad = s.Main, .myMum = f, .myCaller = caller}
+            s.WithDialog(Of frmReportsSub)(Sub() picker.ShowDialog(),
+                Sub(d)
+                    If pass = 2 Then
+                        Session.Click(d.bttnCancel)
+                        Return
+                    End If
+                    d.gridViewReports.FocusedRowHandle = RowOf(d.gridViewReports, "sFILENAME", "Rates")
+                    d.gridviewStatic.SetRowCellValue(0, "Value Type", "Defined Value")
+                    d.gridviewStatic.SetRowCellValue(0, "Value", "1,5")
+                    Session.Click(d.bttnOK)
+                End Sub)
+        Next
+        Assert.Equal({"Defined Value", "1,5"}, {"Value Type", "Value"}.Select(Function(c) Convert.ToString(picker.gridviewStatic.GetRowCellValue(0, c))))
+    End Sub
+
     ' The names of the reports kept in agREPORTS.
     Private Function ReportNames() As List(Of String)
         Dim names As New List(Of String)
@@ -480,6 +536,72 @@ Public Class HelpdeskJobs
         Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
         Assert.Equal("1.05", typed)
         Assert.Equal("1.05", f.txtCalc.Text)
+    End Sub
+
+    ' Report Creation Tool: a formula that adds to itself (Tally, 1, then edited to 1 + Tally), on a
+    ' report with a running total of a field, is still saved after the report is previewed.
+    <Fact>
+    Public Sub ReportCreationToolKeepsAFormulaOfItselfAfterAPreview()
+        s.Sql("INSERT INTO agREPORTFIELDS (SYSREPORTFIELDS, sACTFIELD, sFRFIELD, sTABLE) VALUES (?, ?, ?, ?)", 900091, "iASSIGNEDTO", "Engineer", "agHELPDESKJOBS")
+        s.Sql("INSERT INTO agHELPDESKJOBS (SYSHELPDESKJOBS, iJOBNO, iASSIGNEDTO) VALUES (990911, 990911, 7)")
+        Try
+            Dim f = Session.Find(Of frmReports2)(OpenFresh("Reporting", "Report Creation Tool"))
+            s.Boxes.Run(Sub()
+                            ToolButton(f, "New").PerformClick()
+                            f.tabcontrolReports.SelectedTabPage = f.tabpageReportEdit
+                            f.tabControlEdit.SelectedTabPage = f.XtraTabPage2
+                            f.bttnNewTotal.PerformClick()
+                        End Sub)
+            f.comboboxTotalType.SelectedItem = "Count"
+            f.radiogroupTotal.SelectedIndex = 0
+            Dim fields = DirectCast(f.lookupTotal.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().ToList()
+            f.lookupTotal.ItemIndex = fields.FindIndex(Function(r) CStr(r("sFRFIELD")) = "Engineer")
+            Dim typed As String = Nothing
+            Dim said = s.Saying(Sub()
+                                    f.bttnAddTotal.PerformClick()
+                                    f.tabControlEdit.SelectedTabPage = f.tabPageFormulae
+                                    f.txtNewFormula.Text = "Tally"
+                                    f.radiogroupFormula.SelectedIndex = 0
+                                    f.bttnNewFormula.PerformClick()
+                                    ' (a double click on the formula's row opens the calculator)
+                                    Dim rows = Session.Find(Of DataGridView)(f.gridFormulaDetail)
+                                    Dim detail = rows.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.Tag Is f.gridviewFormulaDetail.Columns("Detail")).Index
+                                    Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                    f.bttnCalc1.PerformClick()
+                                    f.bttnSaveFormula.PerformClick()
+                                    f.gridviewFormulae.FocusedRowHandle = 0
+                                    f.bttnFormulaEdit.PerformClick()
+                                    Invoke(rows, "OnCellDoubleClick", New DataGridViewCellEventArgs(detail, 0))
+                                    f.bttnCalcPlus.PerformClick()
+                                    f.comboCalcFormulae.SelectedIndex = 0
+                                    Session.Invoke(Session.Find(Of ComboBox)(f.comboCalcFormulae), "OnDropDownClosed", EventArgs.Empty)
+                                    typed = f.txtCalc.Text
+                                    f.bttnSaveFormula.PerformClick()
+                                End Sub)
+            Assert.Empty(said.Where(Function(x) x <> "There was an error refreshing the field list."))
+            Assert.Equal("1+Tally", typed)
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Tally of jobs"))
+            ' (the preview, read on a thread of its own, is waited for until it ends or says something;
+            ' its progress timer divides by the count of records, which the thread first has to read)
+            Dim n = s.Boxes.Said.Count
+            Dim enabled = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Enabled).ToList()
+            s.Boxes.Run(Sub()
+                            f.designPanel.SelectedTabIndex = 1
+                            Threading.Thread.Sleep(2000)
+                            Dim until = DateTime.Now.AddSeconds(30)
+                            While f.barBttnThread.Enabled AndAlso s.Boxes.Said.Count = n AndAlso DateTime.Now < until
+                                Application.DoEvents()
+                            End While
+                            f.designPanel.SelectedTabIndex = 0
+                        End Sub)
+            ' (Mono leaves disabled the windows that a box shown by the preview's thread disabled)
+            enabled.ForEach(Sub(x) x.Enabled = True)
+            Assert.Contains("Report Saved Successfully", SaveAs(f, "Tally of jobs"))
+            Assert.Equal("1", s.Scalar("SELECT COUNT(*) FROM agREPORTFORMULAE m JOIN agREPORTS r ON m.iREPORTID = r.SYSREPORTS WHERE r.sFILENAME = ?", "Tally of jobs"))
+        Finally
+            s.Sql("DELETE FROM agHELPDESKJOBS WHERE SYSHELPDESKJOBS = 990911")
+            s.Sql("DELETE FROM agREPORTFIELDS WHERE SYSREPORTFIELDS = ?", 900091)
+        End Try
     End Sub
 
     ' The row of a grid whose column holds text.
@@ -873,6 +995,17 @@ Public Class HelpdeskJobs
         Dim selected = f.CustServSched.SelectedDate
         Assert.Empty(s.Saying(Sub() Session.Invoke(f.CustServSched, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))))
         Assert.Equal(selected, f.CustServSched.SelectedDate)
+    End Sub
+
+    ' Log Scheduler moved on a week (the right-hand 1 Week button): a click on the first day's box
+    ' selects the first day now shown.
+    <Fact>
+    Public Sub LogSchedulerSelectsTheDayShownAfterAWeekOn()
+        Dim f = Session.Find(Of frmCustServSched)(s.OpenBehindGate("Customer Services", "Log Scheduler"))
+        Assert.Empty(s.Saying(Sub() f.btnFWeek.PerformClick()))
+        Dim box = f.CustServSched.Controls.Find("b1", True).Single()
+        Assert.Empty(s.Saying(Sub() Session.Invoke(box, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))))
+        Assert.Equal(f.CustServSched.dStartDate, f.CustServSched.SelectedDate)
     End Sub
 
     ' Help Desk's Management page counts each user's jobs for the period: here two more of Bob's,
